@@ -1,0 +1,54 @@
+Partial Class frmKeHoachMonChiTietListVALLALIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdOpen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdKeHoach As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdChonMon As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdChiaTietTuDong As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuChiaTietKhongOnDinh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChiaTietHocTrinh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdCopy As System.Windows.Forms.ToolStripButton
+    Friend WithEvents optLichThi As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdLayHp_Theo_CTrDT As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdXepTuDongKeHoach As System.Windows.Forms.ToolStripButton
+    Friend WithEvents grcDanhSach As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvDanhSach As DevExpress.XtraGrid.Views.BandedGrid.BandedGridView
+    Friend WithEvents btnAutoMonHoc As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents tb_GiaoVien_LopTC As DevExpress.XtraBars.Navigation.TabPane
+    Friend WithEvents tbGiaoVien As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents tbLopTinChi As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents grcGiaoVien As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvGiaoVien As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colID_cb As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colMaCanBo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colHoTen As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_bm As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lbHocMoi As System.Windows.Forms.Label
+    Friend WithEvents lbDaMo As System.Windows.Forms.Label
+    Friend WithEvents lbSoLop As System.Windows.Forms.Label
+    Friend WithEvents lbTongSV As System.Windows.Forms.Label
+    Friend WithEvents lbHocLai As System.Windows.Forms.Label
+    Friend WithEvents grcLopTinChi As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvLopTinChi As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colID_mon As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_lop_tc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ToolStrip2 As ToolStrip
+    Friend WithEvents btnTaoLopTinChi As ToolStripButton
+    Friend WithEvents btnXoaLopTinChi As ToolStripButton
+    Friend WithEvents colSoNhom As DevExpress.XtraGrid.Columns.GridColumn
+End Class

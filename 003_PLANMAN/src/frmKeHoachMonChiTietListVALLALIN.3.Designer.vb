@@ -1,0 +1,53 @@
+Partial Class frmKeHoachMonChiTietListVALLALIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnChonMonHocTuDongChuyenNganh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lbMaMon As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents lbSoLopKeHoach As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents tsdKeHoachThiBoMon As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnChuanhoa As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnImport As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents btnXepTuDongToanBo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXepTuDongChoCacLopDuocChon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbExcel As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents btnExportExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImportExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents btnXepTKBALLAPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXepTuDongLopChiDinhApi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents btnXoa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXoaTatCa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXoaTheoLopChiDinh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSplitButton2 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents btnTaoLopTinChiToanBo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTaoLopTinChiChoLopChiDinh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbPhongHoc As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents grcPhongHoc As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvPhongHoc As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ToolStripSplitButton3 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents btnBoiMauCacMonDaTaoLopTinChi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBoiMauCacMonDaCoDiem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnXoaMauDaBoi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnTachNhomLop As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenu1 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents btnMnTachLop As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarSubItem1 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents btnMnXoaMon As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnMnChonMonHoc As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnMnChonMonHocTuDong As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnMnTaoLopTinChiChoLop As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnGhepLop As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnXoaGhepLop As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnBoiMauLopGhep As System.Windows.Forms.ToolStripMenuItem
+End Class

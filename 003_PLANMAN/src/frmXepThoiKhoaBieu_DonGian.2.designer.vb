@@ -1,0 +1,54 @@
+Partial Class frmXepThoiKhoaBieu_DonGian
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label3 As Label
+    Friend WithEvents luKhoa As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Label1 As Label
+    Friend WithEvents luDot As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luID_chuyen_nganh As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luKhoaHoc As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luID_he As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luID_co_so As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents grcDanhSach As DevExpress.XtraGrid.GridControl
+    Friend WithEvents bgrvDanhSach As DevExpress.XtraGrid.Views.BandedGrid.BandedGridView
+    Friend WithEvents colTT As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colNhom As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colKy_hieu As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colTen_lop_tc As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colTen_viet_tat As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colSo_tin_chi As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colSi_so As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colCon_lai As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colID_cb As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colThu_0 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colThu_1 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colThu_2 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colThu_3 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colThu_4 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colThu_5 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colThu_6 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colTu_ngay As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colDen_ngay As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colTen_mon As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents lueGiaoVien As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents RepositoryItemGridLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn20 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn19 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemTokenEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTokenEdit
+    Friend WithEvents colSo_sv_max As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents PopupMenu1 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents btnExport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents colGhi_chu As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents btnApDungTuNgayDenNgay As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents colChon As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents luID_bm As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents btnKeThuaLop As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnXoaLop As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnHuyLop As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents colHoc_ky_vao_diem As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+End Class

@@ -1,0 +1,52 @@
+Partial Class lorlaVia_ChiaSoLuongPhong
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbNam_hoc As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cmbHoc_ky As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents grcDanhSach As DevExpress.XtraGrid.GridControl
+    Friend WithEvents btnChiaPhongTheoSoPhong As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents btnXoa As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents grvDanhSachPhong As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents grcDanhSachPhong As DevExpress.XtraGrid.GridControl
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnChiaPhongTheoSoLuong As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents PopupMenu1 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents btnKhoa As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnMoKhoa As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnGenToChuThi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents mneChiaPhongTheoSoLuong As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mneChiaPhongTheoSoPhong As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnXoaPhongThi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents PopupMenu2 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents GridColumn16 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn15 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn17 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn18 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn19 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn26 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnXemDanhSachThiSinh As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents chkChonAllLop As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents btnChiTheoSoLuongTichNhieu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnChiaTheoSoPhongTichNhieu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKhoaNhieu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnMoKhoaNhieu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnGenNhieu As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnChiaThuCong As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnChiaTuDong As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnDanhSoBaoDanh As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GridColumn20 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnThayDoiSiSoDuKien As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents chkChonTatCaPhong As DevExpress.XtraEditors.CheckEdit
+End Class

@@ -1,0 +1,4 @@
+Partial Class lorlaVia_SaoChepLopTinChiOption
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class lorlaVia_ThemLopTinChi
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GridColumn31 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridColumn32 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridColumn37 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridColumn35 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridColumn36 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridColumn38 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridColumn39 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridColumn40 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridColumn33 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridColumn34 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents tab_LichHoc As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents BandedGridColumn1 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn2 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn3 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn4 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn5 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn6 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents btnThemSk As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents btnXoaSk As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents btnThemLop As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents btnXoaLop As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents btnTai As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnLuu As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnThoat As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents luID_he As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents luID_khoa As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents luKhoa_hoc As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents luID_chuyen_nganh As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents BandedGridColumn7 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn8 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents luTuTuan As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents luDenTuan As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents BandedGridColumn9 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents btnThemLopThucHanh As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents luThu As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents luTiet As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents BandedGridColumn10 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn11 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents Label6 As Label
+    Friend WithEvents luID_co_so As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents BandedGridColumn12 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn13 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents tab_KeHoachTuan As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents grcKeHoachTuan As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvKeHoachTuan As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn41 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn42 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn43 As DevExpress.XtraGrid.Columns.GridColumn
+End Class

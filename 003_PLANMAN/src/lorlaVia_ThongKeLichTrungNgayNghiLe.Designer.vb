@@ -1,0 +1,437 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class lorlaVia_ThongKeLichTrungNgayNghiLe
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.RepositoryItemButtonEdit5 = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
+        Me.RepositoryItemButtonEdit3 = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
+        Me.grcDanhSach = New DevExpress.XtraGrid.GridControl()
+        Me.grvDanhSach = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.GridColumn34 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn35 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn36 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn37 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn38 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn40 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn42 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn43 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn44 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn45 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn46 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn47 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn48 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn49 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn50 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn51 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn52 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn53 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn54 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn55 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.GridColumn56 = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RepositoryItemButtonEdit2 = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
+        Me.btnTongHopTrungPhamVi = New DevExpress.XtraEditors.SimpleButton()
+        Me.cmbLop = New DevExpress.XtraEditors.TokenEdit()
+        Me.btnXuatExcel = New DevExpress.XtraEditors.SimpleButton()
+        Me.chkCheckTongTiet = New System.Windows.Forms.CheckBox()
+        CType(Me.RepositoryItemButtonEdit5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemButtonEdit3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grcDanhSach, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grvDanhSach, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemButtonEdit2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.cmbLop.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'RepositoryItemButtonEdit5
+        '
+        Me.RepositoryItemButtonEdit5.AutoHeight = False
+        Me.RepositoryItemButtonEdit5.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Ellipsis)})
+        Me.RepositoryItemButtonEdit5.Name = "RepositoryItemButtonEdit5"
+        Me.RepositoryItemButtonEdit5.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        '
+        'RepositoryItemButtonEdit3
+        '
+        Me.RepositoryItemButtonEdit3.AutoHeight = False
+        Me.RepositoryItemButtonEdit3.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Ellipsis)})
+        Me.RepositoryItemButtonEdit3.Name = "RepositoryItemButtonEdit3"
+        Me.RepositoryItemButtonEdit3.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        '
+        'grcDanhSach
+        '
+        Me.grcDanhSach.AllowDrop = True
+        Me.grcDanhSach.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.grcDanhSach.EmbeddedNavigator.Appearance.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.grcDanhSach.EmbeddedNavigator.Appearance.BackColor2 = System.Drawing.Color.WhiteSmoke
+        Me.grcDanhSach.EmbeddedNavigator.Appearance.Options.UseBackColor = True
+        Me.grcDanhSach.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(163, Byte))
+        Me.grcDanhSach.Location = New System.Drawing.Point(9, 58)
+        Me.grcDanhSach.MainView = Me.grvDanhSach
+        Me.grcDanhSach.Name = "grcDanhSach"
+        Me.grcDanhSach.Size = New System.Drawing.Size(1219, 450)
+        Me.grcDanhSach.TabIndex = 32
+        Me.grcDanhSach.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grvDanhSach})
+        '
+        'grvDanhSach
+        '
+        Me.grvDanhSach.Appearance.FocusedCell.BackColor = System.Drawing.Color.DeepSkyBlue
+        Me.grvDanhSach.Appearance.FocusedCell.BackColor2 = System.Drawing.Color.CornflowerBlue
+        Me.grvDanhSach.Appearance.FocusedCell.Options.UseBackColor = True
+        Me.grvDanhSach.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Style3D
+        Me.grvDanhSach.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.GridColumn34, Me.GridColumn35, Me.GridColumn36, Me.GridColumn37, Me.GridColumn38, Me.GridColumn40, Me.GridColumn42, Me.GridColumn43, Me.GridColumn44, Me.GridColumn45, Me.GridColumn46, Me.GridColumn47, Me.GridColumn48, Me.GridColumn49, Me.GridColumn50, Me.GridColumn51, Me.GridColumn52, Me.GridColumn53, Me.GridColumn54, Me.GridColumn55, Me.GridColumn56})
+        Me.grvDanhSach.GridControl = Me.grcDanhSach
+        Me.grvDanhSach.GroupCount = 1
+        Me.grvDanhSach.Name = "grvDanhSach"
+        Me.grvDanhSach.OptionsBehavior.AutoExpandAllGroups = True
+        Me.grvDanhSach.OptionsView.RowAutoHeight = True
+        Me.grvDanhSach.OptionsView.ShowAutoFilterRow = True
+        Me.grvDanhSach.OptionsView.ShowGroupPanel = False
+        Me.grvDanhSach.OptionsView.ShowViewCaption = True
+        Me.grvDanhSach.SortInfo.AddRange(New DevExpress.XtraGrid.Columns.GridColumnSortInfo() {New DevExpress.XtraGrid.Columns.GridColumnSortInfo(Me.GridColumn55, DevExpress.Data.ColumnSortOrder.Ascending), New DevExpress.XtraGrid.Columns.GridColumnSortInfo(Me.GridColumn54, DevExpress.Data.ColumnSortOrder.Ascending)})
+        Me.grvDanhSach.ViewCaption = "DANH SÁCH"
+        '
+        'GridColumn34
+        '
+        Me.GridColumn34.Caption = "GridColumn1"
+        Me.GridColumn34.FieldName = "ID"
+        Me.GridColumn34.Name = "GridColumn34"
+        Me.GridColumn34.OptionsColumn.AllowEdit = False
+        '
+        'GridColumn35
+        '
+        Me.GridColumn35.AppearanceCell.Font = New System.Drawing.Font("Segoe UI", 8.0!)
+        Me.GridColumn35.AppearanceCell.Options.UseFont = True
+        Me.GridColumn35.AppearanceCell.Options.UseTextOptions = True
+        Me.GridColumn35.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
+        Me.GridColumn35.AppearanceCell.TextOptions.VAlignment = DevExpress.Utils.VertAlignment.Center
+        Me.GridColumn35.Caption = "Tên môn"
+        Me.GridColumn35.FieldName = "Ten_mon"
+        Me.GridColumn35.Name = "GridColumn35"
+        Me.GridColumn35.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn35.Tag = "ID_lop_tc"
+        Me.GridColumn35.Visible = True
+        Me.GridColumn35.VisibleIndex = 0
+        '
+        'GridColumn36
+        '
+        Me.GridColumn36.AppearanceCell.Font = New System.Drawing.Font("Segoe UI", 8.0!)
+        Me.GridColumn36.AppearanceCell.Options.UseFont = True
+        Me.GridColumn36.Caption = "Tên lớp tín chỉ"
+        Me.GridColumn36.FieldName = "Ten_lop_tc"
+        Me.GridColumn36.Name = "GridColumn36"
+        Me.GridColumn36.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[True]
+        Me.GridColumn36.Tag = "ID_lop_tc"
+        Me.GridColumn36.Visible = True
+        Me.GridColumn36.VisibleIndex = 2
+        Me.GridColumn36.Width = 74
+        '
+        'GridColumn37
+        '
+        Me.GridColumn37.AppearanceCell.Font = New System.Drawing.Font("Segoe UI", 8.0!)
+        Me.GridColumn37.AppearanceCell.Options.UseFont = True
+        Me.GridColumn37.Caption = "Giáo viên"
+        Me.GridColumn37.FieldName = "Ho_ten"
+        Me.GridColumn37.Name = "GridColumn37"
+        Me.GridColumn37.OptionsColumn.AllowEdit = False
+        Me.GridColumn37.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn37.Visible = True
+        Me.GridColumn37.VisibleIndex = 4
+        Me.GridColumn37.Width = 78
+        '
+        'GridColumn38
+        '
+        Me.GridColumn38.AppearanceCell.Font = New System.Drawing.Font("Segoe UI", 8.0!)
+        Me.GridColumn38.AppearanceCell.Options.UseFont = True
+        Me.GridColumn38.Caption = "Số tiết"
+        Me.GridColumn38.FieldName = "So_tiet"
+        Me.GridColumn38.Name = "GridColumn38"
+        Me.GridColumn38.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn38.Visible = True
+        Me.GridColumn38.VisibleIndex = 5
+        Me.GridColumn38.Width = 78
+        '
+        'GridColumn40
+        '
+        Me.GridColumn40.Caption = "Buổi số"
+        Me.GridColumn40.FieldName = "Buoi_hoc"
+        Me.GridColumn40.Name = "GridColumn40"
+        Me.GridColumn40.OptionsColumn.AllowEdit = False
+        Me.GridColumn40.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn40.Width = 74
+        '
+        'GridColumn42
+        '
+        Me.GridColumn42.AppearanceCell.Font = New System.Drawing.Font("Segoe UI", 8.0!)
+        Me.GridColumn42.AppearanceCell.Options.UseFont = True
+        Me.GridColumn42.Caption = "Phòng học"
+        Me.GridColumn42.FieldName = "So_phong"
+        Me.GridColumn42.Name = "GridColumn42"
+        Me.GridColumn42.OptionsColumn.AllowEdit = False
+        Me.GridColumn42.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn42.Visible = True
+        Me.GridColumn42.VisibleIndex = 6
+        Me.GridColumn42.Width = 78
+        '
+        'GridColumn43
+        '
+        Me.GridColumn43.AppearanceCell.Font = New System.Drawing.Font("Segoe UI", 8.0!)
+        Me.GridColumn43.AppearanceCell.Options.UseFont = True
+        Me.GridColumn43.Caption = "TT"
+        Me.GridColumn43.FieldName = "Tu_tuan"
+        Me.GridColumn43.Name = "GridColumn43"
+        Me.GridColumn43.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn43.UnboundType = DevExpress.Data.UnboundColumnType.[Integer]
+        Me.GridColumn43.Visible = True
+        Me.GridColumn43.VisibleIndex = 9
+        Me.GridColumn43.Width = 78
+        '
+        'GridColumn44
+        '
+        Me.GridColumn44.AppearanceCell.Font = New System.Drawing.Font("Segoe UI", 8.0!)
+        Me.GridColumn44.AppearanceCell.Options.UseFont = True
+        Me.GridColumn44.Caption = "ĐT"
+        Me.GridColumn44.FieldName = "Den_tuan"
+        Me.GridColumn44.Name = "GridColumn44"
+        Me.GridColumn44.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn44.UnboundType = DevExpress.Data.UnboundColumnType.[Integer]
+        Me.GridColumn44.Visible = True
+        Me.GridColumn44.VisibleIndex = 10
+        Me.GridColumn44.Width = 78
+        '
+        'GridColumn45
+        '
+        Me.GridColumn45.Caption = "Tuần học"
+        Me.GridColumn45.FieldName = "Dang_hoc"
+        Me.GridColumn45.Name = "GridColumn45"
+        Me.GridColumn45.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        '
+        'GridColumn46
+        '
+        Me.GridColumn46.Caption = "Thứ"
+        Me.GridColumn46.FieldName = "Thu"
+        Me.GridColumn46.Name = "GridColumn46"
+        Me.GridColumn46.OptionsColumn.AllowEdit = False
+        Me.GridColumn46.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn46.OptionsColumn.ReadOnly = True
+        Me.GridColumn46.Visible = True
+        Me.GridColumn46.VisibleIndex = 7
+        Me.GridColumn46.Width = 78
+        '
+        'GridColumn47
+        '
+        Me.GridColumn47.Caption = "Tiết"
+        Me.GridColumn47.FieldName = "Tiet"
+        Me.GridColumn47.Name = "GridColumn47"
+        Me.GridColumn47.OptionsColumn.AllowEdit = False
+        Me.GridColumn47.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn47.OptionsColumn.ReadOnly = True
+        Me.GridColumn47.Visible = True
+        Me.GridColumn47.VisibleIndex = 8
+        Me.GridColumn47.Width = 78
+        '
+        'GridColumn48
+        '
+        Me.GridColumn48.AppearanceCell.ForeColor = System.Drawing.Color.Red
+        Me.GridColumn48.AppearanceCell.Options.UseForeColor = True
+        Me.GridColumn48.AppearanceCell.Options.UseTextOptions = True
+        Me.GridColumn48.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.GridColumn48.Caption = "Nhóm TC "
+        Me.GridColumn48.FieldName = "Nhom_tu_chon"
+        Me.GridColumn48.Name = "GridColumn48"
+        Me.GridColumn48.OptionsColumn.AllowEdit = False
+        Me.GridColumn48.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[True]
+        Me.GridColumn48.OptionsColumn.ReadOnly = True
+        Me.GridColumn48.Tag = "ID_lop_tc"
+        Me.GridColumn48.Width = 71
+        '
+        'GridColumn49
+        '
+        Me.GridColumn49.Caption = "Phân bổ"
+        Me.GridColumn49.ColumnEdit = Me.RepositoryItemButtonEdit5
+        Me.GridColumn49.Name = "GridColumn49"
+        Me.GridColumn49.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn49.Width = 85
+        '
+        'GridColumn50
+        '
+        Me.GridColumn50.Caption = "ID_cb"
+        Me.GridColumn50.FieldName = "ID_cb"
+        Me.GridColumn50.Name = "GridColumn50"
+        Me.GridColumn50.OptionsColumn.AllowEdit = False
+        Me.GridColumn50.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn50.OptionsColumn.ReadOnly = True
+        '
+        'GridColumn51
+        '
+        Me.GridColumn51.Caption = "ID_phong"
+        Me.GridColumn51.FieldName = "ID_phong"
+        Me.GridColumn51.Name = "GridColumn51"
+        Me.GridColumn51.OptionsColumn.AllowEdit = False
+        Me.GridColumn51.OptionsColumn.AllowMerge = DevExpress.Utils.DefaultBoolean.[False]
+        Me.GridColumn51.OptionsColumn.ReadOnly = True
+        '
+        'GridColumn52
+        '
+        Me.GridColumn52.Caption = "Loại"
+        Me.GridColumn52.FieldName = "Loai_lop"
+        Me.GridColumn52.Name = "GridColumn52"
+        Me.GridColumn52.Tag = "Loai_lop"
+        Me.GridColumn52.Visible = True
+        Me.GridColumn52.VisibleIndex = 1
+        Me.GridColumn52.Width = 32
+        '
+        'GridColumn53
+        '
+        Me.GridColumn53.Caption = "Mã cb"
+        Me.GridColumn53.FieldName = "Ma_cb"
+        Me.GridColumn53.Name = "GridColumn53"
+        Me.GridColumn53.Tag = "Ma_cb"
+        Me.GridColumn53.Visible = True
+        Me.GridColumn53.VisibleIndex = 3
+        Me.GridColumn53.Width = 42
+        '
+        'GridColumn54
+        '
+        Me.GridColumn54.Caption = "Số thứ tự"
+        Me.GridColumn54.FieldName = "Nhip"
+        Me.GridColumn54.Name = "GridColumn54"
+        '
+        'GridColumn55
+        '
+        Me.GridColumn55.Caption = "Ngày"
+        Me.GridColumn55.FieldName = "Beat"
+        Me.GridColumn55.Name = "GridColumn55"
+        Me.GridColumn55.Visible = True
+        Me.GridColumn55.VisibleIndex = 12
+        '
+        'GridColumn56
+        '
+        Me.GridColumn56.Caption = "Diễn giải"
+        Me.GridColumn56.FieldName = "Dien_giai"
+        Me.GridColumn56.Name = "GridColumn56"
+        Me.GridColumn56.Visible = True
+        Me.GridColumn56.VisibleIndex = 11
+        '
+        'RepositoryItemButtonEdit2
+        '
+        Me.RepositoryItemButtonEdit2.AutoHeight = False
+        Me.RepositoryItemButtonEdit2.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Ellipsis)})
+        Me.RepositoryItemButtonEdit2.Name = "RepositoryItemButtonEdit2"
+        Me.RepositoryItemButtonEdit2.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
+        '
+        'btnTongHopTrungPhamVi
+        '
+        Me.btnTongHopTrungPhamVi.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnTongHopTrungPhamVi.ImageOptions.Image = My.Resources.Resources.refresh_16x16
+        Me.btnTongHopTrungPhamVi.Location = New System.Drawing.Point(1138, 29)
+        Me.btnTongHopTrungPhamVi.Name = "btnTongHopTrungPhamVi"
+        Me.btnTongHopTrungPhamVi.Size = New System.Drawing.Size(90, 23)
+        Me.btnTongHopTrungPhamVi.TabIndex = 30
+        Me.btnTongHopTrungPhamVi.Text = "Tổng hợp"
+        '
+        'cmbLop
+        '
+        Me.cmbLop.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmbLop.Location = New System.Drawing.Point(9, 3)
+        Me.cmbLop.Name = "cmbLop"
+        Me.cmbLop.Properties.Appearance.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmbLop.Properties.Appearance.Options.UseFont = True
+        Me.cmbLop.Properties.Separators.AddRange(New String() {","})
+        Me.cmbLop.Size = New System.Drawing.Size(1219, 22)
+        Me.cmbLop.TabIndex = 28
+        '
+        'btnXuatExcel
+        '
+        Me.btnXuatExcel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnXuatExcel.ImageOptions.Image = My.Resources.Resources.insert_16x16
+        Me.btnXuatExcel.Location = New System.Drawing.Point(1042, 29)
+        Me.btnXuatExcel.Name = "btnXuatExcel"
+        Me.btnXuatExcel.Size = New System.Drawing.Size(90, 23)
+        Me.btnXuatExcel.TabIndex = 30
+        Me.btnXuatExcel.Text = "Xuất excel"
+        '
+        'chkCheckTongTiet
+        '
+        Me.chkCheckTongTiet.AutoSize = True
+        Me.chkCheckTongTiet.Location = New System.Drawing.Point(9, 31)
+        Me.chkCheckTongTiet.Name = "chkCheckTongTiet"
+        Me.chkCheckTongTiet.Size = New System.Drawing.Size(582, 19)
+        Me.chkCheckTongTiet.TabIndex = 33
+        Me.chkCheckTongTiet.Text = "Cho phép bỏ những sự kiện trùng nếu tổng tiết đã xếp vượt quá tổng tiết thiết lập " &
+    "(được coi là đã xếp bù)"
+        Me.chkCheckTongTiet.UseVisualStyleBackColor = True
+        '
+        'lorlaVia_ThongKeLichTrungNgayNghiLe
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1240, 520)
+        Me.Controls.Add(Me.chkCheckTongTiet)
+        Me.Controls.Add(Me.grcDanhSach)
+        Me.Controls.Add(Me.btnXuatExcel)
+        Me.Controls.Add(Me.btnTongHopTrungPhamVi)
+        Me.Controls.Add(Me.cmbLop)
+        Me.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Name = "lorlaVia_ThongKeLichTrungNgayNghiLe"
+        Me.Text = "lorlaVia_ThongKeLichTrungNgayNghiLe"
+        CType(Me.RepositoryItemButtonEdit5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemButtonEdit3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grcDanhSach, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grvDanhSach, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemButtonEdit2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.cmbLop.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents cmbLop As DevExpress.XtraEditors.TokenEdit
+    Friend WithEvents btnTongHopTrungPhamVi As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents RepositoryItemButtonEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents RepositoryItemButtonEdit3 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents grcDanhSach As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvDanhSach As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn34 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn35 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn36 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn37 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn38 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn40 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn42 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn43 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn44 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn45 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn46 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn47 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn48 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn49 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn50 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn51 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn52 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn53 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn54 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn55 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn56 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemButtonEdit5 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents btnXuatExcel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents chkCheckTongTiet As CheckBox
+End Class

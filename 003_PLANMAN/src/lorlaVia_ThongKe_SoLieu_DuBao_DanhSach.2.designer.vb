@@ -1,0 +1,66 @@
+Partial Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdExportExcel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmbHoc_ky As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents optCTDT As System.Windows.Forms.RadioButton
+    Friend WithEvents optDangKySom As System.Windows.Forms.RadioButton
+    Friend WithEvents grdViewMon As System.Windows.Forms.DataGridView
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmbID_nganh As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cmbID_chuyen_nganh As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cmbNam_hoc As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbID_he As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents cmbID_khoa As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdPrint_old As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmbDot_dang_ky As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Ky_hieu As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Ten_mon As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents so_tiet As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents So_hoc_trinh As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents So_sv As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Hoc_lai As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Hoc_vuot As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Tong As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmbTu_khoa_hoc As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cmbID_lop As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents fg As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents cmdVIEW As System.Windows.Forms.ToolStripButton
+    Friend WithEvents opt1 As System.Windows.Forms.RadioButton
+    Friend WithEvents opt2 As System.Windows.Forms.RadioButton
+    Friend WithEvents chkLoai_bo_hoc_vuot As System.Windows.Forms.CheckBox
+    Friend WithEvents grdChiTiet As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmbTu_khoa As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmbDen_khoa As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cmHocPhanNhomMonCon As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents chHienThiChiTiet As System.Windows.Forms.CheckBox
+    Friend WithEvents ctmLop As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents btnChiTiet As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdTaoLopTuDong As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdTaoKy As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtSearch As System.Windows.Forms.TextBox
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
+    Friend WithEvents cmdSySoLop As System.Windows.Forms.ToolStripButton
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grcSuKien As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grcTKB As DevExpress.XtraGrid.GridControl
+    Friend WithEvents SplashScreenManager As DevExpress.XtraSplashScreen.SplashScreenManager
+    Friend WithEvents ttTKB As ToolTip
+    Friend WithEvents grvSuKien As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn26 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTenLop As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colGiaoVien As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colBuoiSo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPhongHoc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn28 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn31 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn12 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemMemoEdit As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents GridColumn27 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPhanBo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemButtonEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents colID_cb_sk As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_phong_sk As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn41 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn62 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn76 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn77 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn78 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn79 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn83 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnRight As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnLeft As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents luLop As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridLookUpEditLopGoc As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn84 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn85 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn86 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn87 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn88 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn89 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn90 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn91 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btn_Redo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_Undo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GridColumn34 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents luID_co_so As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luID_he As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luID_khoa As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luID_chuyen_nganh As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luKhoa_hoc As DevExpress.XtraEditors.LookUpEdit
+End Class

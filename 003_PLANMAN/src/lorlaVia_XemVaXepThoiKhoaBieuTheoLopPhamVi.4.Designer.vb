@@ -1,0 +1,52 @@
+Partial Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tgHienThiCaSang As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tgHienThiCaChieu As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tgHienThiCaToi As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tgDoRongThichNghi As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tgCheDoMergeCell As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents grvTKB As DevExpress.XtraGrid.Views.BandedGrid.BandedGridView
+    Friend WithEvents GridBand1 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents CaiDatKhac As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents btnThietLapThongTinSuDung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnReload As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tgHienThiLuoiSuKienChiTiet As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tabLichBanCacPhong As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents tabLichBan1Phong As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents grcPhongHoc As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvPhongHoc As DevExpress.XtraGrid.Views.BandedGrid.AdvBandedGridView
+    Friend WithEvents GridBand9 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents BandedGridColumn3 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn14 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn5 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn4 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn6 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridBand10 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents BandedGridColumn7 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridBand11 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents BandedGridColumn8 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridBand12 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents BandedGridColumn9 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridBand13 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents BandedGridColumn10 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridBand14 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents BandedGridColumn11 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridBand15 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents BandedGridColumn12 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents GridBand16 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents BandedGridColumn13 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents btnGoiYPhong As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents luID_phong As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents grcLichBanCua1Phong As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvLichBanCua1Phong As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemMemoEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents DropDownButton4 As DevExpress.XtraEditors.DropDownButton
+    Friend WithEvents CaiDatKhuVucPhongHoc As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents btnThietLapKeHoachNamTinSuDung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tsLocPhongHocTrong As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tsKiemTraPhongTheoSuKienDangChon As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents chkKiemTraSucChuaPhong As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents MenuKhuVucDanhSachSuKien As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents btnMnNgatSuKien As DevExpress.XtraBars.BarButtonItem
+End Class

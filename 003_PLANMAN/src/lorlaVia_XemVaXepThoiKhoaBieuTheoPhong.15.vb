@@ -1,0 +1,4 @@
+Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class lorlaVia_XepLichThiTheoDot
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnQuetDanhSachThiSinhTrungLichHoc As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents DropDownButton2 As DevExpress.XtraEditors.DropDownButton
+    Friend WithEvents PopupIn As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents btnInDanhSachLichThi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnInDanhSachLichThiGiaoVien As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnInDanhSachLichPhanCongGiaoVien As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ID_phong As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ID_cb_coi_thi1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ID_cb_coi_thi2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Gio_bat_dau_code As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Gio_ket_thuc_code As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents luDot As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents luNgayThi As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents luTiet As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents TT As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkLocPhongTrongLich As System.Windows.Forms.CheckBox
+    Friend WithEvents btnTaiDuLieu As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnDanhSachPhanCongCanBoCoiThi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnInLichThiTheoLopTinChi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GridColumn19 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colThanhPhanThi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Group As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ID_thanh_phan_thi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkUuTienCungHocPhanThiCungCoSo As System.Windows.Forms.CheckBox
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn20 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents chkLocGiaoVienDuKien As System.Windows.Forms.CheckBox
+    Friend WithEvents luNamHoc As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luHocKy As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GridColumn21 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnBienBanXacNhanCoiThi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnInLichThiTheoTuan As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnInBangPhanCongCanBoCoiThi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents chkChoPhepXepLich As System.Windows.Forms.CheckBox
+    Friend WithEvents chkChoPhepTimGiaoVienKhacNgoaiDuKien As System.Windows.Forms.CheckBox
+    Friend WithEvents btnQuetLaiSoTietThiTheoSoPhutThi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnCaiDatTruongSuDung As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents DropDownButton3 As DevExpress.XtraEditors.DropDownButton
+    Friend WithEvents PopInTongHop As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents btnTongHopSoLuongCanBoCoiThiTheoGio As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnTongHopSoLuongDuThiTheoKhoa As DevExpress.XtraBars.BarButtonItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class lorlaVia_XepThoiKhoaBieuThuCong
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grcSuKien As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grcTKB As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvTKB As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents SplashScreenManager As DevExpress.XtraSplashScreen.SplashScreenManager
+    Friend WithEvents GridColumn13 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn14 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn15 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn16 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn17 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn18 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn19 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_0_checktiet As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_1_checktiet As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_2_checktiet As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_3_checktiet As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_4_checktiet As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_5_checktiet As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn55 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn56 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn57 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn58 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn59 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn60 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ttTKB As System.Windows.Forms.ToolTip
+    Friend WithEvents grvSuKien As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn26 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTenLop As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colGiaoVien As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colBuoiSo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPhongHoc As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn28 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn31 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn12 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents SplitContainerControl_Main As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents SplitContainerControlGiaoVien_PhongHoc As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents SplitContainerControlLich_PhamVi As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents RepositoryItemMemoEdit As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents GridColumn27 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents TabPanePhong As DevExpress.XtraBars.Navigation.TabPane
+    Friend WithEvents tabLichBan1Phong As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents tabLichBanCacPhong As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents grcLichBanCua1Phong As DevExpress.XtraGrid.GridControl
+End Class

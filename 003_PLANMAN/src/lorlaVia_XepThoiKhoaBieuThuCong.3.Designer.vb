@@ -1,0 +1,56 @@
+Partial Class lorlaVia_XepThoiKhoaBieuThuCong
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grvLichBanCua1Phong As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemMemoEdit4 As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents colPhanBo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemButtonEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents colID_cb_sk As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_phong_sk As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn40 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents MenuKhuVucDanhSachSuKien As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents btnMnNgatSuKien As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents btnMnThemSuKien As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnMnXoaSuKien As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnMnLichPhanBo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GridColumn41 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn62 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnKiemTraLichTrong As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GridColumn63 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn64 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn65 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn66 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn67 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn68 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn69 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn70 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn71 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn72 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn73 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn74 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn75 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnKiemTraTrungLich As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GridColumn76 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn77 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnKhoaLich As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnMoKhoa As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents GridColumn78 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn79 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_6_checktiet As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn81 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn82 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn83 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnXuatLichRaExcel As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnCapNhatLichTuExcel As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKiemTraLopChuaXepLich As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKiemTraGiaoVienDayKhacCoSo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKiemTraLichTrungNgayNghiLe As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSaoChepSuKienLopTinChi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnRight As DevExpress.XtraEditors.SimpleButton
+End Class

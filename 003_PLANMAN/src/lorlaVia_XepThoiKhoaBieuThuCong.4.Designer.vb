@@ -1,0 +1,55 @@
+Partial Class lorlaVia_XepThoiKhoaBieuThuCong
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnLeft As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents luLop As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridLookUpEditLopGoc As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn84 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn85 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn86 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn87 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn88 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn89 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn90 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn91 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btn_Redo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_Undo As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents grcPhongHoc As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvPhongHoc As DevExpress.XtraGrid.Views.BandedGrid.AdvBandedGridView
+    Friend WithEvents BandedGridColumn3 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn4 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn5 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn6 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn7 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn8 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn9 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn10 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn11 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn12 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn13 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents BandedGridColumn14 As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents btnKiemTraTrungGiaoVien As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKiemTraTrungPhongHoc As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents grcKeHoachTuan As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvKeHoachTuan As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn29 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn30 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn32 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn33 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn34 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents luID_co_so As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luID_he As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luID_khoa As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luID_chuyen_nganh As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents luKhoa_hoc As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents tabKeHoachTuan As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents colTen_ca As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents MemoSuKien As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents chkCheckDieuKienPhamVi As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents spEditHight As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents chkChoPhepThayDoiKhauBai As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ckPhamVi As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkCheckAll As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+End Class

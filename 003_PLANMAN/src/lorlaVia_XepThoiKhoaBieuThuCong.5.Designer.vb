@@ -1,0 +1,55 @@
+Partial Class lorlaVia_XepThoiKhoaBieuThuCong
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents spEditSoTietTach As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents BarSubItem1 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents mnThem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnXoa As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnLichPhanBo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnSaoChep As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnThoat As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents Bar2 As DevExpress.XtraBars.Bar
+    Friend WithEvents btnThietLapTruongHienThi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents tsLocLichHienThiTheoSuKien As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tsHienThiLichChiTietLopTinChi As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tsHienThiLichChiTietLopTinChiCungPhamVi As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tsLocLichHienThiSuKienLopTinChiTheoGiaiDoanSuKien As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents GridBand9 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents GridBand10 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents GridBand11 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents GridBand12 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents GridBand13 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents GridBand14 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents GridBand15 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents GridBand16 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents Thu_0_ids As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_1_ids As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_2_ids As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_3_ids As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_4_ids As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_5_ids As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Thu_6_ids As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents BehaviorManager1 As DevExpress.Utils.Behaviors.BehaviorManager
+    Friend WithEvents DragDropEvents1 As DevExpress.Utils.DragDrop.DragDropEvents
+    Friend WithEvents tsKiemTraSucChua As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tsKiemTraPhongTheoSuKienDangChon As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents tsLocPhongHocTrong As DevExpress.XtraBars.BarToggleSwitchItem
+    Friend WithEvents DropDownButton1 As DevExpress.XtraEditors.DropDownButton
+    Friend WithEvents CaiDatKhuVucPhongHoc As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents luID_phong As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents TabPaneGiaoVien As DevExpress.XtraBars.Navigation.TabPane
+    Friend WithEvents tabLichMotGiaoVien As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents luID_cb As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents grcLichMotGiaoVien As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvLichMotGiaoVien As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemMemoEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents tabLichTatCaGiaoVien As DevExpress.XtraBars.Navigation.TabNavigationPage
+    Friend WithEvents DropDownButton2 As DevExpress.XtraEditors.DropDownButton
+    Friend WithEvents grcGiaoVien As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvGiaoVien As DevExpress.XtraGrid.Views.BandedGrid.AdvBandedGridView
+    Friend WithEvents GridBand17 As DevExpress.XtraGrid.Views.BandedGrid.GridBand
+    Friend WithEvents colMa_cb As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+    Friend WithEvents colHo_ten As DevExpress.XtraGrid.Views.BandedGrid.BandedGridColumn
+End Class
