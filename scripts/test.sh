@@ -1,0 +1,17 @@
+#!/usr/bin/env bash
+# Builds the whole solution, starts the local PostgreSQL stand-in and runs the tests under Mono and Xvfb.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+dotnet build PLANMAN.sln -nologo -v q
+if [ -f scripts/db.sh ]; then bash scripts/db.sh; fi
+export MONO_IOMAP=all
+runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+out=$(mktemp)
+set +e
+xvfb-run -a mono "$runner" tests/PLANMAN.Tests/bin/Debug/PLANMAN.Tests.dll -parallel none 2>&1 | tee "$out"
+rc=${PIPESTATUS[0]}
+set -e
+awk '/Total: [0-9]+/ { gsub(",", ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t = $(i+1); if ($i == "Failed:") f = $(i+1); if ($i == "Errors:") e = $(i+1) } }
+     END { if (t != "") printf "Tests: %d passed, %d failed\n", t - f - e, f + e }' "$out"
+rm -f "$out"
+exit $rc
