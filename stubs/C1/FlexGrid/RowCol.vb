@@ -1,0 +1,559 @@
+' Stands in for C1.Win.C1FlexGrid's Row, Column, RowCollection, ColumnCollection, CellRange and HitTestInfo:
+' the rows and columns of a flex grid (fixed header rows/cols, sizes, captions, names, alignment, merging
+' flags, visibility) and rectangular blocks of cells that the program fills and styles (GetCellRange(...).Data).
+Imports System.Collections.ObjectModel
+
+Namespace C1.Win.C1FlexGrid
+
+    Public MustInherit Class RowCol
+        Friend Grid As C1FlexGrid
+        Friend _index As Integer
+        Private _visible As Boolean = True
+        Private _allowMerging As Boolean
+        Private _style As CellStyle
+
+        Public ReadOnly Property Index As Integer
+            Get
+                Return _index
+            End Get
+        End Property
+        Public Property UserData As Object
+        Public Property AllowEditing As Boolean = True
+        Public Property AllowResizing As Boolean = True
+        Public Property Format As String
+        Public Property DataType As Type
+
+        Public Property Visible As Boolean
+            Get
+                Return _visible
+            End Get
+            Set(value As Boolean)
+                _visible = value
+                Changed()
+            End Set
+        End Property
+        Public Property AllowMerging As Boolean
+            Get
+                Return _allowMerging
+            End Get
+            Set(value As Boolean)
+                _allowMerging = value
+                Changed()
+            End Set
+        End Property
+
+        ''' <summary>The style of the whole row or column, made on first use from Normal.</summary>
+        Public Property Style As CellStyle
+            Get
+                If _style Is Nothing Then _style = New CellStyle("", Nothing)
+                Return _style
+            End Get
+            Set(value As CellStyle)
+                _style = value
+                Changed()
+            End Set
+        End Property
+        Friend ReadOnly Property StyleOrNothing As CellStyle
+            Get
+                Return _style
+            End Get
+        End Property
+
+        Public Property TextAlign As TextAlignEnum
+            Get
+                Return If(_style Is Nothing, TextAlignEnum.GeneralCenter, _style.TextAlign)
+            End Get
+            Set(value As TextAlignEnum)
+                Style.TextAlign = value
+                Changed()
+            End Set
+        End Property
+
+        Public ReadOnly Property IsNew As Boolean
+            Get
+                Return Grid Is Nothing
+            End Get
+        End Property
+
+        Friend Sub Changed()
+            If Grid IsNot Nothing Then Grid.LayoutChanged()
+        End Sub
+    End Class
+
+    Public Class Row
+        Inherits RowCol
+        Private _height As Integer = -1
+        Friend ReadOnly Data As New Dictionary(Of Column, Object)
+        Friend ReadOnly CellStyles As New Dictionary(Of Column, CellStyle)
+        Friend ReadOnly Images As New Dictionary(Of Column, Image)
+
+        ''' <summary>Height in pixels; -1 means the collection's DefaultSize.</summary>
+        Public Property Height As Integer
+            Get
+                Return _height
+            End Get
+            Set(value As Integer)
+                _height = value
+                Changed()
+            End Set
+        End Property
+        Public ReadOnly Property HeightDisplay As Integer
+            Get
+                If Not Visible Then Return 0
+                Return If(_height >= 0, _height, If(Grid Is Nothing, 20, Grid.Rows.DefaultSize))
+            End Get
+        End Property
+
+        Default Public Property Item(col As Integer) As Object
+            Get
+                Return Grid(_index, col)
+            End Get
+            Set(value As Object)
+                Grid(_index, col) = value
+            End Set
+        End Property
+        Default Public Property Item(colName As String) As Object
+            Get
+                Return Grid(_index, colName)
+            End Get
+            Set(value As Object)
+                Grid(_index, colName) = value
+            End Set
+        End Property
+
+        Public Property Caption As String
+            Get
+                Return If(Grid Is Nothing OrElse Grid.Cols.Fixed = 0, "", CStr(If(Grid(_index, 0), "")))
+            End Get
+            Set(value As String)
+                If Grid IsNot Nothing AndAlso Grid.Cols.Fixed > 0 Then Grid(_index, 0) = value
+            End Set
+        End Property
+
+        ''' <summary>The DataRowView behind this row when the grid is bound.</summary>
+        Public ReadOnly Property DataSource As Object
+            Get
+                Return If(Grid Is Nothing, Nothing, Grid.BoundRow(_index))
+            End Get
+        End Property
+    End Class
+
+    Public Class Column
+        Inherits RowCol
+        Private _width As Integer = -1
+        Private _name As String = ""
+
+        Public Property Width As Integer
+            Get
+                Return _width
+            End Get
+            Set(value As Integer)
+                _width = value
+                Changed()
+            End Set
+        End Property
+        Public ReadOnly Property WidthDisplay As Integer
+            Get
+                If Not Visible Then Return 0
+                Return If(_width >= 0, _width, If(Grid Is Nothing, 75, Grid.Cols.DefaultSize))
+            End Get
+        End Property
+
+        Public Property Name As String
+            Get
+                Return _name
+            End Get
+            Set(value As String)
+                _name = If(value, "")
+            End Set
+        End Property
+
+        ''' <summary>The name of the bound field (set when the grid is bound; the program may set it too).</summary>
+        Public Property ID As String
+
+        ''' <summary>The text of the column's first fixed row.</summary>
+        Public Property Caption As String
+            Get
+                If Grid Is Nothing OrElse Grid.Rows.Fixed = 0 Then Return _name
+                Return CStr(If(Grid.GetData(0, _index), ""))
+            End Get
+            Set(value As String)
+                If Grid IsNot Nothing AndAlso Grid.Rows.Fixed > 0 Then Grid.SetData(0, _index, value)
+            End Set
+        End Property
+
+        Default Public Property Item(row As Integer) As Object
+            Get
+                Return Grid(row, _index)
+            End Get
+            Set(value As Object)
+                Grid(row, _index) = value
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>Common part of the row and column collections: count, fixed and frozen counts, default size.</summary>
+    Public MustInherit Class RowColCollection(Of T As {RowCol, New})
+        Implements IEnumerable(Of T)
+
+        Friend ReadOnly Items As New List(Of T)
+        Friend Grid As C1FlexGrid
+        Private _fixed As Integer
+        Private _default As Integer
+
+        Protected Sub New(defaultSize As Integer)
+            _default = defaultSize
+        End Sub
+
+        Friend Sub Attach(g As C1FlexGrid)
+            Grid = g
+            For Each it In Items
+                it.Grid = g
+            Next
+            Renumber()
+        End Sub
+
+        Public Property Count As Integer
+            Get
+                Return Items.Count
+            End Get
+            Set(value As Integer)
+                If value < 0 Then value = 0
+                While Items.Count > value
+                    Items.RemoveAt(Items.Count - 1)
+                End While
+                While Items.Count < value
+                    Items.Add(NewItem())
+                End While
+                Renumber()
+            End Set
+        End Property
+
+        Public Property Fixed As Integer
+            Get
+                Return _fixed
+            End Get
+            Set(value As Integer)
+                _fixed = Math.Max(0, value)
+                If Count < _fixed Then Count = _fixed Else Changed()
+            End Set
+        End Property
+
+        Public Property Frozen As Integer
+        Public Property MinSize As Integer
+        Public Property MaxSize As Integer
+
+        Public Property DefaultSize As Integer
+            Get
+                Return _default
+            End Get
+            Set(value As Integer)
+                _default = value
+                Changed()
+            End Set
+        End Property
+
+        Default Public ReadOnly Property Item(index As Integer) As T
+            Get
+                Return Items(index)
+            End Get
+        End Property
+
+        Private Function NewItem() As T
+            Dim it As New T()
+            it.Grid = Grid
+            Return it
+        End Function
+
+        Public Function Add() As T
+            Dim it = NewItem()
+            Items.Add(it)
+            Renumber()
+            Return it
+        End Function
+
+        Public Function Insert(index As Integer) As T
+            Dim it = NewItem()
+            Items.Insert(index, it)
+            Renumber()
+            Return it
+        End Function
+
+        Public Sub InsertRange(index As Integer, count As Integer)
+            For i = 1 To count
+                Items.Insert(index, NewItem())
+            Next
+            Renumber()
+        End Sub
+
+        Public Sub Remove(index As Integer)
+            Items.RemoveAt(index)
+            Renumber()
+        End Sub
+
+        Public Sub Remove(item As T)
+            Items.Remove(item)
+            Renumber()
+        End Sub
+
+        Public Sub RemoveRange(index As Integer, count As Integer)
+            Items.RemoveRange(index, count)
+            Renumber()
+        End Sub
+
+        Public Sub Clear()
+            Items.Clear()
+            Renumber()
+        End Sub
+
+        Public Sub Move(oldIndex As Integer, newIndex As Integer)
+            Dim it = Items(oldIndex)
+            Items.RemoveAt(oldIndex)
+            Items.Insert(newIndex, it)
+            Renumber()
+        End Sub
+
+        Public Function IndexOf(item As T) As Integer
+            Return Items.IndexOf(item)
+        End Function
+
+        Friend Sub Renumber()
+            For i = 0 To Items.Count - 1
+                Items(i)._index = i
+            Next
+            Changed()
+        End Sub
+
+        Private Sub Changed()
+            If Grid IsNot Nothing Then Grid.LayoutChanged()
+        End Sub
+
+        Public Function GetEnumerator() As IEnumerator(Of T) Implements IEnumerable(Of T).GetEnumerator
+            Return Items.GetEnumerator()
+        End Function
+
+        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Items.GetEnumerator()
+        End Function
+    End Class
+
+    Public Class RowCollection
+        Inherits RowColCollection(Of Row)
+        Public Sub New()
+            MyBase.New(20)
+        End Sub
+    End Class
+
+    Public Class ColumnCollection
+        Inherits RowColCollection(Of Column)
+        Public Sub New()
+            MyBase.New(75)
+        End Sub
+
+        ''' <summary>Columns as the designer writes them: count, fixed, frozen, min and max width, default width, layout.</summary>
+        Public Sub New(count As Integer, fixed As Integer, frozen As Integer, minSize As Integer, maxSize As Integer, defaultSize As Integer, info As String)
+            MyBase.New(defaultSize)
+            Me.Count = count
+            Me.Fixed = fixed
+            Me.Frozen = frozen
+            Me.MinSize = minSize
+            Me.MaxSize = maxSize
+        End Sub
+
+        Default Public Overloads ReadOnly Property Item(name As String) As Column
+            Get
+                Dim i = IndexOf(name)
+                If i < 0 Then Throw New ArgumentException("Column '" & name & "' not found.")
+                Return Items(i)
+            End Get
+        End Property
+
+        Public Overloads Function IndexOf(name As String) As Integer
+            For i = 0 To Items.Count - 1
+                If String.Equals(Items(i).Name, name, StringComparison.OrdinalIgnoreCase) Then Return i
+            Next
+            Return -1
+        End Function
+
+        Public Function Contains(name As String) As Boolean
+            Return IndexOf(name) >= 0
+        End Function
+    End Class
+
+    ''' <summary>A block of cells (r1,c1)-(r2,c2) of a grid; setting Data or Style sets every cell in it.</summary>
+    Public Class CellRange
+        Private ReadOnly _grid As C1FlexGrid
+        Public r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer
+
+        Public Sub New()
+            r1 = -1 : c1 = -1 : r2 = -1 : c2 = -1
+        End Sub
+
+        Friend Sub New(grid As C1FlexGrid, row1 As Integer, col1 As Integer, row2 As Integer, col2 As Integer)
+            _grid = grid
+            r1 = row1 : c1 = col1 : r2 = row2 : c2 = col2
+        End Sub
+
+        Public ReadOnly Property TopRow As Integer
+            Get
+                Return Math.Min(r1, r2)
+            End Get
+        End Property
+        Public ReadOnly Property BottomRow As Integer
+            Get
+                Return Math.Max(r1, r2)
+            End Get
+        End Property
+        Public ReadOnly Property LeftCol As Integer
+            Get
+                Return Math.Min(c1, c2)
+            End Get
+        End Property
+        Public ReadOnly Property RightCol As Integer
+            Get
+                Return Math.Max(c1, c2)
+            End Get
+        End Property
+        Public ReadOnly Property IsSingleCell As Boolean
+            Get
+                Return r1 = r2 AndAlso c1 = c2
+            End Get
+        End Property
+        Public ReadOnly Property IsValid As Boolean
+            Get
+                Return _grid IsNot Nothing AndAlso TopRow >= 0 AndAlso LeftCol >= 0 AndAlso BottomRow < _grid.Rows.Count AndAlso RightCol < _grid.Cols.Count
+            End Get
+        End Property
+
+        Public Function Contains(row As Integer, col As Integer) As Boolean
+            Return row >= TopRow AndAlso row <= BottomRow AndAlso col >= LeftCol AndAlso col <= RightCol
+        End Function
+
+        Private Sub ForEachCell(action As Action(Of Integer, Integer))
+            For r = TopRow To BottomRow
+                For c = LeftCol To RightCol
+                    action(r, c)
+                Next
+            Next
+        End Sub
+
+        ''' <summary>The top-left cell's value; setting it puts the value into every cell of the range.</summary>
+        Public Property Data As Object
+            Get
+                Return _grid.GetData(TopRow, LeftCol)
+            End Get
+            Set(value As Object)
+                ForEachCell(Sub(r, c) _grid.SetData(r, c, value))
+            End Set
+        End Property
+
+        Public ReadOnly Property DataDisplay As String
+            Get
+                Return _grid.GetDataDisplay(TopRow, LeftCol)
+            End Get
+        End Property
+
+        Public Property Clip As String
+            Get
+                Return _grid.ClipOf(Me)
+            End Get
+            Set(value As String)
+                Dim lines = value.Replace(vbCrLf, vbLf).Split(ControlChars.Lf)
+                For i = 0 To Math.Min(lines.Length, BottomRow - TopRow + 1) - 1
+                    Dim cells = lines(i).Split(ControlChars.Tab)
+                    For j = 0 To Math.Min(cells.Length, RightCol - LeftCol + 1) - 1
+                        _grid.SetData(TopRow + i, LeftCol + j, cells(j))
+                    Next
+                Next
+            End Set
+        End Property
+
+        Public Property Style As CellStyle
+            Get
+                Return _grid.GetCellStyle(TopRow, LeftCol)
+            End Get
+            Set(value As CellStyle)
+                ForEachCell(Sub(r, c) _grid.SetCellStyle(r, c, value))
+            End Set
+        End Property
+
+        ''' <summary>The style the top-left cell is shown with (its own over row, column and Normal/Fixed).</summary>
+        Public ReadOnly Property StyleDisplay As CellStyle
+            Get
+                Return _grid.GetStyleDisplay(TopRow, LeftCol)
+            End Get
+        End Property
+
+        ''' <summary>A style of the cells' own (made on first use) so that changes touch only this range.</summary>
+        Public ReadOnly Property StyleNew As CellStyle
+            Get
+                Dim s = _grid.GetCellStyle(TopRow, LeftCol)
+                If s Is Nothing OrElse s.Name <> "" Then
+                    s = If(s Is Nothing, New CellStyle("", _grid.Styles.Normal), New CellStyle("", s))
+                    Style = s
+                End If
+                Return s
+            End Get
+        End Property
+
+        Public Property Image As Image
+            Get
+                Return _grid.GetCellImage(TopRow, LeftCol)
+            End Get
+            Set(value As Image)
+                ForEachCell(Sub(r, c) _grid.SetCellImage(r, c, value))
+            End Set
+        End Property
+
+        Public Property UserData As Object
+
+        Public Sub Clear()
+            ForEachCell(Sub(r, c)
+                            _grid.SetData(r, c, Nothing)
+                            _grid.SetCellStyle(r, c, CType(Nothing, CellStyle))
+                        End Sub)
+        End Sub
+
+        Public Sub Normalize()
+            Dim t = TopRow, b = BottomRow, l = LeftCol, rr = RightCol
+            r1 = t : r2 = b : c1 = l : c2 = rr
+        End Sub
+    End Class
+
+    Public Class CellRangeCollection
+        Inherits Collection(Of CellRange)
+        Friend Grid As C1FlexGrid
+        Public Overloads Function Add(range As CellRange) As Integer
+            MyBase.Add(range)
+            If Grid IsNot Nothing Then Grid.Invalidate()
+            Return Count - 1
+        End Function
+        Public Overloads Function Add(r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer) As Integer
+            Return Add(Grid.GetCellRange(r1, c1, r2, c2))
+        End Function
+    End Class
+
+    Public Class HitTestInfo
+        Friend Sub New(row As Integer, col As Integer, type As HitTestTypeEnum, pt As Point)
+            Me.Row = row
+            Me.Column = col
+            Me.Type = type
+            Me.Point = pt
+        End Sub
+        Public ReadOnly Property Row As Integer
+        Public ReadOnly Property Column As Integer
+        Public ReadOnly Property Type As HitTestTypeEnum
+        Public ReadOnly Property Point As Point
+        Public ReadOnly Property X As Integer
+            Get
+                Return Point.X
+            End Get
+        End Property
+        Public ReadOnly Property Y As Integer
+            Get
+                Return Point.Y
+            End Get
+        End Property
+    End Class
+
+End Namespace

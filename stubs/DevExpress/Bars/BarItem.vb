@@ -1,0 +1,395 @@
+' Stands in for DevExpress.XtraBars.BarItem and its kinds (BarButtonItem, BarSubItem, BarCheckItem,
+' BarToggleSwitchItem, BarEditItem, BarLinkContainerItem, BarListItem, BarToolbarsListItem): the commands that
+' designer files put on a form's bars and popup menus. Each item makes ToolStrip items for the places it is
+' linked to and keeps them in step with Caption, Visibility, Enabled and image; a click raises ItemClick.
+Imports System.ComponentModel
+
+Namespace DevExpress.XtraBars
+
+    Public Enum BarItemVisibility
+        Always
+        Never
+        OnlyInCustomizing
+        OnlyInRuntime
+    End Enum
+
+    Public Enum BarItemPaintStyle
+        [Standard]
+        Caption
+        CaptionInMenu
+        CaptionGlyph
+    End Enum
+
+    Public Enum BarLinkUserDefines
+        None = 0
+        Caption = 1
+        PaintStyle = 2
+        Width = 4
+    End Enum
+
+    Public Delegate Sub ItemClickEventHandler(sender As Object, e As ItemClickEventArgs)
+
+    Public Class ItemClickEventArgs
+        Inherits EventArgs
+        Public Sub New(item As BarItem, link As BarItemLink)
+            Me.Item = item
+            Me.Link = link
+        End Sub
+        Public ReadOnly Property Item As BarItem
+        Public ReadOnly Property Link As BarItemLink
+    End Class
+
+    ''' <summary>Image settings of an item: an Image, a large image, an SVG image, or an index into the manager's Images.</summary>
+    Public Class BarItemImageOptions
+        Private ReadOnly _owner As BarItem
+        Private _image As Image
+        Friend Sub New(owner As BarItem)
+            _owner = owner
+        End Sub
+        Public Property Image As Image
+            Get
+                Return _image
+            End Get
+            Set(value As Image)
+                _image = value
+                _owner.Refresh()
+            End Set
+        End Property
+        Public Property LargeImage As Image
+        Public Property SvgImage As Object
+        Public Property ImageList As Object
+        Public Property ImageIndex As Integer = -1
+        Public Property LargeImageIndex As Integer = -1
+        Public ReadOnly Property ImageUri As New BarImageUri()
+    End Class
+
+    ''' <summary>Name of a built-in image the item asks for; there is no image gallery here, so it is only kept.</summary>
+    Public Class BarImageUri
+        Public Property Uri As String
+    End Class
+
+    <DesignTimeVisible(False), ToolboxItem(False)>
+    Public MustInherit Class BarItem
+        Inherits Component
+
+        Private _caption As String = ""
+        Private _visibility As BarItemVisibility = BarItemVisibility.Always
+        Private _enabled As Boolean = True
+        Private ReadOnly _views As New List(Of ToolStripItem)
+
+        Protected Sub New()
+            ImageOptions = New BarItemImageOptions(Me)
+        End Sub
+
+        Public Property Name As String = ""
+        Public Property Id As Integer
+        Public Property Tag As Object
+        Public Property Hint As String
+        Public Property CausesValidation As Boolean
+        Public Property PaintStyle As BarItemPaintStyle
+        Public Property Manager As BarManager
+        Public ReadOnly Property ImageOptions As BarItemImageOptions
+
+        Public ReadOnly Property ImageUri As BarImageUri
+            Get
+                Return ImageOptions.ImageUri
+            End Get
+        End Property
+
+        Public Property ImageIndex As Integer
+            Get
+                Return ImageOptions.ImageIndex
+            End Get
+            Set(value As Integer)
+                ImageOptions.ImageIndex = value
+                Refresh()
+            End Set
+        End Property
+
+        Public Property Caption As String
+            Get
+                Return _caption
+            End Get
+            Set(value As String)
+                _caption = If(value, "")
+                Refresh()
+            End Set
+        End Property
+
+        Public Property Visibility As BarItemVisibility
+            Get
+                Return _visibility
+            End Get
+            Set(value As BarItemVisibility)
+                _visibility = value
+                Refresh()
+            End Set
+        End Property
+
+        Public Property Enabled As Boolean
+            Get
+                Return _enabled
+            End Get
+            Set(value As Boolean)
+                _enabled = value
+                Refresh()
+            End Set
+        End Property
+
+        Public Event ItemClick As ItemClickEventHandler
+
+        ''' <summary>Runs the item as if the user had clicked it.</summary>
+        Public Sub PerformClick()
+            OnClick(New BarItemLink(Me, Nothing))
+        End Sub
+
+        Friend Overridable Sub OnClick(link As BarItemLink)
+            If Not _enabled Then Return
+            Dim e As New ItemClickEventArgs(Me, link)
+            RaiseEvent ItemClick(Me, e)
+            If Manager IsNot Nothing Then Manager.RaiseItemClick(e)
+        End Sub
+
+        Friend ReadOnly Property IsShown As Boolean
+            Get
+                Return _visibility = BarItemVisibility.Always OrElse _visibility = BarItemVisibility.OnlyInRuntime
+            End Get
+        End Property
+
+        Friend Function CurrentImage() As Image
+            If ImageOptions.Image IsNot Nothing Then Return ImageOptions.Image
+            If ImageOptions.LargeImage IsNot Nothing Then Return ImageOptions.LargeImage
+            Dim il = TryCast(ImageOptions.ImageList, ImageList)
+            If il IsNot Nothing AndAlso ImageIndex >= 0 AndAlso ImageIndex < il.Images.Count Then Return il.Images(ImageIndex)
+            If Manager IsNot Nothing Then Return Manager.ImageAt(ImageIndex)
+            Return Nothing
+        End Function
+
+        ''' <summary>Makes the ToolStrip item that shows this item's link on a bar (inMenu False) or in a menu.</summary>
+        Friend Function CreateView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
+            Dim v = MakeView(link, inMenu)
+            v.Tag = link
+            _views.Add(v)
+            ApplyTo(v)
+            AddHandler v.Disposed, Sub() _views.Remove(v)
+            Return v
+        End Function
+
+        Protected Overridable Function MakeView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
+            Dim v As ToolStripItem
+            If inMenu Then v = New ToolStripMenuItem() Else v = New ToolStripButton()
+            AddHandler v.Click, Sub() OnClick(link)
+            Return v
+        End Function
+
+        Protected Overridable Sub ApplyTo(v As ToolStripItem)
+            Dim link = TryCast(v.Tag, BarItemLink)
+            v.Text = If(link IsNot Nothing, link.Caption, _caption)
+            v.Name = Name
+            v.Enabled = _enabled
+            v.Visible = IsShown
+            v.ToolTipText = Hint
+            Dim img = CurrentImage()
+            v.Image = img
+            Dim style = If(link IsNot Nothing, link.PaintStyle, PaintStyle)
+            If TypeOf v Is ToolStripButton OrElse TypeOf v Is ToolStripDropDownButton Then
+                v.DisplayStyle = If(img Is Nothing OrElse style = BarItemPaintStyle.CaptionGlyph OrElse style = BarItemPaintStyle.Caption,
+                                    If(img Is Nothing, ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.ImageAndText),
+                                    ToolStripItemDisplayStyle.Image)
+                If v.DisplayStyle = ToolStripItemDisplayStyle.Image AndAlso style = BarItemPaintStyle.Standard AndAlso img Is Nothing Then v.DisplayStyle = ToolStripItemDisplayStyle.Text
+            End If
+        End Sub
+
+        ''' <summary>Brings every ToolStrip item that shows this item up to date.</summary>
+        Friend Sub Refresh()
+            For Each v In _views.ToArray()
+                ApplyTo(v)
+                If v.Owner IsNot Nothing AndAlso TypeOf v.Owner.Parent Is BarDockControl Then
+                    DirectCast(v.Owner.Parent, BarDockControl).FitToBars()
+                End If
+            Next
+        End Sub
+    End Class
+
+    Public Class BarButtonItem
+        Inherits BarItem
+        Public Sub New()
+        End Sub
+        Public Sub New(manager As BarManager, caption As String)
+            Me.Caption = caption
+            If manager IsNot Nothing Then manager.Items.Add(Me)
+        End Sub
+        Public Property ButtonStyle As BarButtonStyle
+        Public Property DropDownControl As PopupMenu
+
+        Protected Overrides Function MakeView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
+            If DropDownControl IsNot Nothing AndAlso Not inMenu Then
+                Dim b As New ToolStripSplitButton()
+                AddHandler b.ButtonClick, Sub() OnClick(link)
+                AddHandler b.DropDownOpening, Sub()
+                                                  b.DropDownItems.Clear()
+                                                  DropDownControl.FillMenu(b.DropDownItems)
+                                              End Sub
+                b.DropDownItems.Add(New ToolStripSeparator())
+                Return b
+            End If
+            Return MyBase.MakeView(link, inMenu)
+        End Function
+    End Class
+
+    Public Enum BarButtonStyle
+        [Default]
+        Check
+        DropDown
+        CheckDropDown
+    End Enum
+
+    ''' <summary>A check item: a click flips Checked, then raises CheckedChanged and ItemClick.</summary>
+    Public Class BarCheckItem
+        Inherits BarItem
+        Private _checked As Boolean
+        Public Event CheckedChanged As ItemClickEventHandler
+
+        Public Property Checked As Boolean
+            Get
+                Return _checked
+            End Get
+            Set(value As Boolean)
+                If _checked = value Then Return
+                _checked = value
+                Refresh()
+                RaiseEvent CheckedChanged(Me, New ItemClickEventArgs(Me, Nothing))
+            End Set
+        End Property
+
+        Public Property BindableChecked As Boolean
+            Get
+                Return Checked
+            End Get
+            Set(value As Boolean)
+                Checked = value
+            End Set
+        End Property
+
+        Friend Overrides Sub OnClick(link As BarItemLink)
+            If Not Enabled Then Return
+            Checked = Not Checked
+            MyBase.OnClick(link)
+        End Sub
+
+        Protected Overrides Sub ApplyTo(v As ToolStripItem)
+            MyBase.ApplyTo(v)
+            If TypeOf v Is ToolStripButton Then DirectCast(v, ToolStripButton).Checked = _checked
+            If TypeOf v Is ToolStripMenuItem Then DirectCast(v, ToolStripMenuItem).Checked = _checked
+        End Sub
+    End Class
+
+    ''' <summary>An on/off switch; on a bar it shows as a checked button whose text tells the state.</summary>
+    Public Class BarToggleSwitchItem
+        Inherits BarCheckItem
+        Public Property EditValue As Object
+            Get
+                Return Checked
+            End Get
+            Set(value As Object)
+                Checked = CBool(If(value, False))
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A submenu: on a bar a drop-down button, in a menu a menu item, holding its own links.</summary>
+    Public Class BarSubItem
+        Inherits BarItem
+        Public Sub New()
+            LinksPersistInfo = New LinksInfo()
+        End Sub
+        Public ReadOnly Property LinksPersistInfo As LinksInfo
+        Public Property MenuCaption As String
+
+        Public ReadOnly Property ItemLinks As IList(Of BarItemLink)
+            Get
+                Return LinksPersistInfo.Select(Function(l) l.MakeLink()).ToList()
+            End Get
+        End Property
+
+        Public Sub AddItem(item As BarItem)
+            LinksPersistInfo.Add(New LinkPersistInfo(item))
+        End Sub
+
+        Protected Overrides Function MakeView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
+            Dim v As ToolStripDropDownItem
+            If inMenu Then v = New ToolStripMenuItem() Else v = New ToolStripDropDownButton()
+            Dim fill = Sub()
+                           v.DropDownItems.Clear()
+                           PopupMenu.FillItems(LinksPersistInfo, v.DropDownItems)
+                       End Sub
+            fill()
+            AddHandler v.DropDownOpening, Sub() fill()
+            AddHandler v.Click, Sub() OnClick(link)
+            Return v
+        End Function
+    End Class
+
+    ''' <summary>A group of links shown in place of the container item.</summary>
+    Public Class BarLinkContainerItem
+        Inherits BarSubItem
+    End Class
+
+    ''' <summary>A list of strings shown as a submenu; a click sets ItemIndex and raises ListItemClick.</summary>
+    Public Class BarListItem
+        Inherits BarItem
+        Public ReadOnly Property Strings As New List(Of String)
+        Public Property ItemIndex As Integer = -1
+        Public Event ListItemClick As EventHandler
+
+        Protected Overrides Function MakeView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
+            Dim v As ToolStripDropDownItem
+            If inMenu Then v = New ToolStripMenuItem() Else v = New ToolStripDropDownButton()
+            AddHandler v.DropDownOpening, Sub()
+                                              v.DropDownItems.Clear()
+                                              For i = 0 To Strings.Count - 1
+                                                  Dim k = i
+                                                  Dim mi As New ToolStripMenuItem(Strings(i)) With {.Checked = (i = ItemIndex)}
+                                                  AddHandler mi.Click, Sub()
+                                                                           ItemIndex = k
+                                                                           RaiseEvent ListItemClick(Me, EventArgs.Empty)
+                                                                           OnClick(link)
+                                                                       End Sub
+                                                  v.DropDownItems.Add(mi)
+                                              Next
+                                          End Sub
+            v.DropDownItems.Add(New ToolStripSeparator())
+            Return v
+        End Function
+    End Class
+
+    ''' <summary>A submenu listing the manager's bars; a click shows or hides that bar.</summary>
+    Public Class BarToolbarsListItem
+        Inherits BarItem
+        Protected Overrides Function MakeView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
+            Dim v As ToolStripDropDownItem
+            If inMenu Then v = New ToolStripMenuItem() Else v = New ToolStripDropDownButton()
+            AddHandler v.DropDownOpening, Sub()
+                                              v.DropDownItems.Clear()
+                                              If Manager Is Nothing Then Return
+                                              For Each b As Bar In Manager.Bars
+                                                  Dim bb = b
+                                                  Dim mi As New ToolStripMenuItem(If(b.Text, b.BarName)) With {.Checked = b.Visible}
+                                                  AddHandler mi.Click, Sub() bb.Visible = Not bb.Visible
+                                                  v.DropDownItems.Add(mi)
+                                              Next
+                                          End Sub
+            v.DropDownItems.Add(New ToolStripSeparator())
+            Return v
+        End Function
+    End Class
+
+    ''' <summary>A caption that does nothing when clicked.</summary>
+    Public Class BarStaticItem
+        Inherits BarItem
+        Protected Overrides Function MakeView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
+            Return New ToolStripLabel()
+        End Function
+    End Class
+
+End Namespace
