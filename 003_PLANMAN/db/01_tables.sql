@@ -9,7 +9,7 @@ CREATE TABLE dbo.[PLAN_LopTinChi_TC] (
     [GiangVienPTHPId] NVARCHAR(50),
     [He_so_ngoai_gio] FLOAT,
     [Hoc_ky_vao_diem] INT,
-    [Huy_lop] BIT NOT NULL DEFAULT 0,
+    [Huy_lop] BIT DEFAULT 0,
     [ID_cb] NVARCHAR(50),
     [ID_cb2] NVARCHAR(50),
     [ID_cb3] NVARCHAR(50),
@@ -24,12 +24,12 @@ CREATE TABLE dbo.[PLAN_LopTinChi_TC] (
     [ID_lops] NVARCHAR(MAX),
     [ID_mon_tc] INT,
     [ID_phong] INT,
-    [is_MienHoc] BIT NOT NULL DEFAULT 0,
-    [isHien_thi_tren_cong] BIT NOT NULL DEFAULT 0,
-    [isHien_thi_tren_cong_sv] BIT NOT NULL DEFAULT 0,
-    [isThuc_hanh] BIT NOT NULL DEFAULT 0,
+    [is_MienHoc] BIT DEFAULT 0,
+    [isHien_thi_tren_cong] BIT DEFAULT 0,
+    [isHien_thi_tren_cong_sv] BIT DEFAULT 0,
+    [isThuc_hanh] BIT DEFAULT 0,
     [Loai_lop] INT,
-    [Lock_lop_tc] BIT NOT NULL DEFAULT 0,
+    [Lock_lop_tc] BIT DEFAULT 0,
     [Ly_do] NVARCHAR(500),
     [Nam_hoc_vao_diem] NVARCHAR(200),
     [Ngay_thi] DATETIME,
@@ -54,12 +54,12 @@ CREATE TABLE dbo.[PLAN_MonTinChi_TC] (
     [Ghi_chu] NVARCHAR(500),
     [He_so] FLOAT,
     [ID_co_so_dao_tao] INT,
-    [ID_mon] INT NOT NULL PRIMARY KEY,
-    [ID_mon_tc] INT,
+    [ID_mon] INT,
+    [ID_mon_tc] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Kiem_tra] FLOAT,
     [Ky_dang_ky] INT,
     [Ky_hieu_lop_tc] NVARCHAR(200),
-    [Locked] BIT NOT NULL DEFAULT 0,
+    [Locked] BIT DEFAULT 0,
     [Ly_thuyet] FLOAT,
     [Ngay_dang_ky] DATETIME,
     [So_tien] FLOAT,
@@ -71,7 +71,7 @@ CREATE TABLE dbo.[PLAN_MonTinChi_TC] (
     [Thuc_hanh] FLOAT,
     [Thuc_tap] FLOAT,
     [Tich_hop] FLOAT,
-    [Tu_chon] BIT NOT NULL DEFAULT 0,
+    [Tu_chon] BIT DEFAULT 0,
     [Tu_hoc] FLOAT
 )
 GO
@@ -86,13 +86,14 @@ CREATE TABLE dbo.[STU_Lop] (
     [ID_khoa] INT,
     [ID_lop] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_phong] INT,
-    [isLop_chat_luong_cao] BIT NOT NULL DEFAULT 0,
+    [isLop_chat_luong_cao] BIT DEFAULT 0,
     [Khoa_hoc] INT,
     [Khoi_lop] INT,
     [Nien_khoa] NVARCHAR(200),
-    [Ra_truong] BIT NOT NULL DEFAULT 0,
+    [Ra_truong] BIT DEFAULT 0,
     [So_sv] INT,
-    [Ten_lop] NVARCHAR(500)
+    [Ten_lop] NVARCHAR(500),
+    [Lop_chuyen_nganh] BIT DEFAULT 0
 )
 GO
 
@@ -119,7 +120,7 @@ GO
 
 CREATE TABLE dbo.[PLAN_SukiensTinChi_TC] (
     [Ca_hoc] INT,
-    [Da_xep_lich] BIT NOT NULL DEFAULT 0,
+    [Da_xep_lich] BIT DEFAULT 0,
     [Den_nam] INT,
     [Den_ngay] DATETIME,
     [Den_ngay_dk] DATETIME,
@@ -137,11 +138,11 @@ CREATE TABLE dbo.[PLAN_SukiensTinChi_TC] (
     [ID_phuong_phap_day2] INT,
     [ID_su_kien] INT,
     [ID_xep_tkb] INT,
-    [isDa_xep_gv] BIT NOT NULL DEFAULT 0,
-    [isDa_xep_lich] BIT NOT NULL DEFAULT 0,
-    [isDa_xep_phong] BIT NOT NULL DEFAULT 0,
+    [isDa_xep_gv] BIT DEFAULT 0,
+    [isDa_xep_lich] BIT DEFAULT 0,
+    [isDa_xep_phong] BIT DEFAULT 0,
     [Loai_tiet] INT,
-    [Locked] BIT NOT NULL DEFAULT 0,
+    [Locked] BIT DEFAULT 0,
     [PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai_ID] INT,
     [So_tiet] INT,
     [So_tiet_da_giang] FLOAT,
@@ -172,7 +173,7 @@ CREATE TABLE dbo.[TCT_DotThi_Phong] (
     [ID_mons] NVARCHAR(MAX),
     [ID_phong] INT,
     [ID_thanh_phan_thi] INT,
-    [isEdit] BIT NOT NULL DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
     [Khoa_hocs] NVARCHAR(MAX),
     [Ngay_thi] DATETIME,
     [Si_so] INT,
@@ -187,7 +188,7 @@ CREATE TABLE dbo.[TCT_DotThi_Phong] (
 GO
 
 CREATE TABLE dbo.[PLAN_GiaoVien] (
-    [Active] BIT NOT NULL DEFAULT 0,
+    [Active] BIT DEFAULT 0,
     [Dien_thoai] NVARCHAR(200),
     [Ho_ten] NVARCHAR(500),
     [ID_bm] INT,
@@ -201,38 +202,39 @@ CREATE TABLE dbo.[PLAN_GiaoVien] (
     [id_khoa] INT,
     [Ma_cb] NVARCHAR(200),
     [Ngay_sinh] DATETIME,
-    [SDT] NVARCHAR(200)
+    [SDT] NVARCHAR(200),
+    [Thinh_giang] BIT DEFAULT 0
 )
 GO
 
 CREATE TABLE dbo.[STU_DanhSachLopTinChi] (
-    [Cai_thien] BIT NOT NULL DEFAULT 0,
-    [Chot_hp] BIT NOT NULL DEFAULT 0,
-    [Chuyen_nganh2] BIT NOT NULL DEFAULT 0,
-    [CLC] BIT NOT NULL DEFAULT 0,
-    [Cu_tuyen] BIT NOT NULL DEFAULT 0,
+    [Cai_thien] BIT DEFAULT 0,
+    [Chot_hp] BIT DEFAULT 0,
+    [Chuyen_nganh2] BIT DEFAULT 0,
+    [CLC] BIT DEFAULT 0,
+    [Cu_tuyen] BIT DEFAULT 0,
     [Dia_chi] NVARCHAR(500),
     [Don_gia] FLOAT,
-    [Duyet] BIT NOT NULL DEFAULT 0,
+    [Duyet] BIT DEFAULT 0,
     [Ghi_chu_insert] NVARCHAR(MAX),
-    [Hoc_lai] BIT NOT NULL DEFAULT 0,
+    [Hoc_lai] INT,
     [Hoc_phi_theo_hoc_phan] FLOAT,
     [Hoc_phi_theo_hoc_phan_Thu_Them] FLOAT,
-    [Huy_dang_ky] BIT NOT NULL DEFAULT 0,
+    [Huy_dang_ky] BIT DEFAULT 0,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_chuc_danh] INT,
     [Id_lop] INT,
     [ID_lop_tc] INT,
-    [ID_sv] INT,
-    [is_MienHoc] BIT NOT NULL DEFAULT 0,
-    [Ky_phu] BIT NOT NULL DEFAULT 0,
-    [Locked_DuocThu] BIT NOT NULL DEFAULT 0,
-    [Lop_chat_luong_cao] BIT NOT NULL DEFAULT 0,
+    [ID_sv] NVARCHAR(50),
+    [is_MienHoc] BIT DEFAULT 0,
+    [Ky_phu] BIT DEFAULT 0,
+    [Locked_DuocThu] BIT DEFAULT 0,
+    [Lop_chat_luong_cao] BIT DEFAULT 0,
     [Ly_do] NVARCHAR(500),
-    [Mien_giam_hp] BIT NOT NULL DEFAULT 0,
+    [Mien_giam_hp] BIT DEFAULT 0,
     [Ngay_dang_ky] DATETIME,
-    [Ngoai_ngan_sach] BIT NOT NULL DEFAULT 0,
-    [Rut_bot_hoc_phan] BIT NOT NULL DEFAULT 0,
+    [Ngoai_ngan_sach] BIT DEFAULT 0,
+    [Rut_bot_hoc_phan] BIT DEFAULT 0,
     [So_tin_chi_LT] FLOAT,
     [So_tin_chi_TH] FLOAT,
     [Thong_tin_lich_hoc] NVARCHAR(MAX),
@@ -242,13 +244,11 @@ CREATE TABLE dbo.[STU_DanhSachLopTinChi] (
 GO
 
 CREATE TABLE dbo.[STU_DanhSach] (
-    [Duyet] BIT NOT NULL DEFAULT 0,
     [ID_dt_sv] INT,
     [ID_lop] INT,
-    [ID_lop_tc] INT,
-    [ID_sv] INT,
-    [ToChuyenNganh] BIT NOT NULL DEFAULT 0,
-    [ToKhongChuyenNganh] BIT NOT NULL DEFAULT 0,
+    [ID_sv] NVARCHAR(50),
+    [ToChuyenNganh] BIT DEFAULT 0,
+    [ToKhongChuyenNganh] BIT DEFAULT 0,
     [Trang_thai] INT
 )
 GO
@@ -260,17 +260,24 @@ CREATE TABLE dbo.[dmPhongHoc] (
     [ID_nha] INT,
     [ID_phong] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_tang] INT,
-    [isNgoai_tinh] BIT NOT NULL DEFAULT 0,
-    [Khong_XepLichHoc] BIT NOT NULL DEFAULT 0,
+    [isNgoai_tinh] BIT DEFAULT 0,
+    [Khong_XepLichHoc] BIT DEFAULT 0,
     [So_phong] NVARCHAR(200),
-    [Suc_chua] INT
+    [Suc_chua] INT,
+    [So_sv] INT,
+    [Thiet_bi] NVARCHAR(MAX),
+    [Khong_ToChucThi] BIT DEFAULT 0,
+    [Suc_chua_thi] INT,
+    [Ghi_chu] NVARCHAR(500),
+    [isCo_so_thuc_hanh_thuc_tap] BIT DEFAULT 0,
+    [Mo_ta_co_so_thuc_tap] NVARCHAR(MAX)
 )
 GO
 
 CREATE TABLE dbo.[PLAN_KeHoachMon] (
     [Bai_tap] FLOAT,
     [Bai_tap_lon] FLOAT,
-    [Fix] BIT NOT NULL DEFAULT 0,
+    [Fix] BIT DEFAULT 0,
     [Hoc_ky] INT,
     [ID_cb] NVARCHAR(50),
     [ID_cb2] NVARCHAR(50),
@@ -278,12 +285,12 @@ CREATE TABLE dbo.[PLAN_KeHoachMon] (
     [ID_cb4] NVARCHAR(50),
     [ID_cb5] NVARCHAR(50),
     [ID_hinh_thuc] INT,
-    [ID_kh_mon] INT,
+    [ID_kh_mon] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_lop] INT,
     [ID_lop_ghep] INT,
-    [ID_mon] INT NOT NULL PRIMARY KEY,
+    [ID_mon] INT,
     [ID_phong_hoc] INT,
-    [Lock] BIT NOT NULL DEFAULT 0,
+    [Lock] BIT DEFAULT 0,
     [Ly_thuyet] FLOAT,
     [Nam_hoc] NVARCHAR(200),
     [So_hoc_trinh] FLOAT,
@@ -292,7 +299,8 @@ CREATE TABLE dbo.[PLAN_KeHoachMon] (
     [STT_mon] INT,
     [Thuc_hanh] FLOAT,
     [Thuc_tap] FLOAT,
-    [Tong_so_tiet] FLOAT
+    [Tong_so_tiet] FLOAT,
+    [STT_Nhom] INT
 )
 GO
 
@@ -302,18 +310,20 @@ CREATE TABLE dbo.[PLAN_HocKyDangKy_TC] (
     [Den_tuan] INT,
     [Dot] INT,
     [Hoc_ky] INT,
-    [Hoc_tu_nguyen] BIT NOT NULL DEFAULT 0,
-    [Khoa_xep_TKB] BIT NOT NULL DEFAULT 0,
+    [Hoc_tu_nguyen] BIT DEFAULT 0,
+    [Khoa_xep_TKB] BIT DEFAULT 0,
     [Ky_dang_ky] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Ky_phu] BIT NOT NULL DEFAULT 0,
+    [Ky_phu] BIT DEFAULT 0,
     [lock] NVARCHAR(200),
-    [lock_ds_lop] BIT NOT NULL DEFAULT 0,
+    [lock_ds_lop] BIT DEFAULT 0,
     [Mo_ta_chi_tiet] NVARCHAR(MAX),
     [Nam_hoc] NVARCHAR(200),
     [Ngay_het_han_duyet] DATETIME,
     [Tu_nam] INT,
     [Tu_ngay] DATETIME,
-    [Tu_tuan] INT
+    [Tu_tuan] INT,
+    [Chon_dang_ky] BIT DEFAULT 0,
+    [ID_phan_loai] INT
 )
 GO
 
@@ -321,16 +331,16 @@ CREATE TABLE dbo.[MARK_TochucThiChiTiet_TC] (
     [Dot_hoc_diem] INT,
     [Ghi_chu_thi] NVARCHAR(500),
     [Hoc_ky_diem] INT,
-    [ID_ds_thi] INT,
+    [ID_ds_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_loai_doi_tuong_thi] INT,
     [ID_phong_thi] INT,
-    [ID_sv] INT,
-    [ID_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Locked_tui] BIT NOT NULL DEFAULT 0,
+    [ID_sv] NVARCHAR(50),
+    [ID_thi] INT,
+    [Locked_tui] BIT DEFAULT 0,
     [Nam_hoc_diem] NVARCHAR(200),
     [So_bao_danh] NVARCHAR(50),
     [So_phach] NVARCHAR(50),
-    [Tui_so] INT
+    [Tui_so] NVARCHAR(50)
 )
 GO
 
@@ -342,7 +352,7 @@ CREATE TABLE dbo.[STU_HoSoSinhVien] (
     [ID_gioi_tinh] INT,
     [ID_he_khac] INT,
     [ID_nganh_khac] INT,
-    [ID_sv] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_sv] NVARCHAR(50) NOT NULL PRIMARY KEY,
     [ID_tinh_ns] NVARCHAR(MAX),
     [Ma_sv] NVARCHAR(200),
     [Ngay_sinh] DATETIME
@@ -383,8 +393,8 @@ CREATE TABLE dbo.[dmGioThi] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Thu_tu_ca] INT,
     [Tiet] INT,
-    [TimeEnd] DATETIME,
-    [TimeStart] DATETIME
+    [TimeEnd] TIME,
+    [TimeStart] TIME
 )
 GO
 
@@ -392,13 +402,15 @@ CREATE TABLE dbo.[dmCoSoDaoTao] (
     [Dia_chi] NVARCHAR(500),
     [ID_co_so] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Ma_co_so] NVARCHAR(200),
-    [Ten_co_so] NVARCHAR(500)
+    [Ten_co_so] NVARCHAR(500),
+    [Mo_ta_co_so] NVARCHAR(MAX),
+    [isNgoai_tinh] BIT DEFAULT 0,
+    [isCo_so_thuc_tap] BIT DEFAULT 0
 )
 GO
 
 CREATE TABLE dbo.[PLAN_KeHoachNam] (
     [ID_kh] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Nam] INT,
     [Nam_hoc] NVARCHAR(200)
 )
 GO
@@ -410,7 +422,7 @@ CREATE TABLE dbo.[TCT_DotThi_ThiSinh] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_dot_thi_phong] INT,
     [ID_loai_doi_tuong_thi] INT,
-    [ID_sv] INT,
+    [ID_sv] NVARCHAR(50),
     [Nam_hoc_diem] NVARCHAR(200),
     [SBD] NVARCHAR(50)
 )
@@ -429,11 +441,27 @@ CREATE TABLE dbo.[MARK_TochucThi_TC] (
     [Khoa_hoc] INT,
     [Ky_dang_ky] INT,
     [Lan_thi] INT,
-    [Locked] BIT NOT NULL DEFAULT 0,
+    [Locked] BIT DEFAULT 0,
     [Nam_hoc] NVARCHAR(200),
     [Ngay_thi] DATETIME,
     [So_tiet] INT,
-    [Tu_tiet] INT
+    [Tu_tiet] INT,
+    [ID_he] INT,
+    [Ca_thi] INT,
+    [Nhom_tiet] INT,
+    [Gio_thi] NVARCHAR(50),
+    [ID_mon_tc] INT,
+    [Buoi_so] INT,
+    [So_phong_thi] INT,
+    [So_sinh_vien] INT,
+    [Tien_to_tui] NVARCHAR(50),
+    [Can_bo_lap_phach] NVARCHAR(200),
+    [Ngay_dong_tui] DATETIME,
+    [Ngay_gia_han_nhap_diem] DATETIME,
+    [Ghi_chu] NVARCHAR(500),
+    [Ten_lops] NVARCHAR(MAX),
+    [Ten_lop_hps] NVARCHAR(MAX),
+    [Khoa_hocs] NVARCHAR(MAX)
 )
 GO
 
@@ -452,13 +480,18 @@ CREATE TABLE dbo.[MARK_ToChucThiPhong_TC] (
     [ID_cb_ho_tro] NVARCHAR(50),
     [ID_cb_thu_ky_thi] NVARCHAR(50),
     [ID_dot_thi_phong] INT,
-    [ID_phong] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [ID_phong_thi] INT,
+    [ID_phong] INT,
+    [ID_phong_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_thi_main] INT,
     [Ngay_thi] DATETIME,
     [So_tiet] INT,
     [Ten_phong] NVARCHAR(500),
-    [Tu_tiet] INT
+    [Tu_tiet] INT,
+    [So_sv] INT,
+    [Dot_thi] INT,
+    [Ca_thi] INT,
+    [Nhom_tiet] INT,
+    [Ghi_chu] NVARCHAR(500)
 )
 GO
 
@@ -477,8 +510,8 @@ CREATE TABLE dbo.[TCT_DotThi_DuKienMoPhong] (
     [ID_mons] NVARCHAR(MAX),
     [ID_nguon_du_lieu] INT,
     [ID_thanh_phan_thi] INT,
-    [isGen] BIT NOT NULL DEFAULT 0,
-    [isLock] BIT NOT NULL DEFAULT 0,
+    [isGen] BIT DEFAULT 0,
+    [isLock] BIT DEFAULT 0,
     [Si_so_max] INT,
     [So_luong_phong] INT
 )
@@ -502,12 +535,12 @@ CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTaoChiTiet] (
     [ID_hinh_thuc_thi] INT,
     [ID_mon] INT,
     [ID_phongs] NVARCHAR(MAX),
-    [Khong_tinh_TBCHT] BIT NOT NULL DEFAULT 0,
+    [Khong_tinh_TBCHT] BIT DEFAULT 0,
     [Kiem_tra] FLOAT,
     [Kien_thuc] INT,
     [Ky_thu] INT,
     [Ly_thuyet] FLOAT,
-    [Mon_tot_nghiep] BIT NOT NULL DEFAULT 0,
+    [Mon_tot_nghiep] BIT DEFAULT 0,
     [Nhom_tu_chon] INT,
     [Nhom_tu_chon_chung] INT,
     [So_hoc_trinh] FLOAT,
@@ -520,8 +553,9 @@ CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTaoChiTiet] (
     [Thuc_hanh] FLOAT,
     [Thuc_tap] FLOAT,
     [Tich_hop] FLOAT,
-    [Tu_chon] BIT NOT NULL DEFAULT 0,
-    [Tu_hoc] FLOAT
+    [Tu_chon] BIT DEFAULT 0,
+    [Tu_hoc] FLOAT,
+    [Mon_nganh] BIT DEFAULT 0
 )
 GO
 
@@ -533,10 +567,10 @@ CREATE TABLE dbo.[dmGioHoc] (
     [Gio_ket_thuc_code] NVARCHAR(200),
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Tiet] INT,
-    [TimeEnd] DATETIME,
-    [TimeEndPractice] DATETIME,
-    [TimeStart] DATETIME,
-    [TimeStartPractice] DATETIME
+    [TimeEnd] TIME,
+    [TimeEndPractice] TIME,
+    [TimeStart] TIME,
+    [TimeStartPractice] TIME
 )
 GO
 
@@ -545,7 +579,7 @@ CREATE TABLE dbo.[dmChuyenNganh] (
     [ID_chuyen_nganh] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_khoi_nganh] INT,
     [ID_nganh] INT,
-    [Khoi_su_pham] BIT NOT NULL DEFAULT 0,
+    [Khoi_su_pham] BIT DEFAULT 0,
     [Ma_chuyen_nganh] NVARCHAR(200)
 )
 GO
@@ -575,7 +609,20 @@ CREATE TABLE dbo.[TCT_DotThi] (
     [Mo_ta] NVARCHAR(MAX),
     [Nam_hoc] NVARCHAR(200),
     [Ten_dot] NVARCHAR(500),
-    [Tu_ngay] DATETIME
+    [Tu_ngay] DATETIME,
+    [Gan_cb_tu_ngay] DATETIME,
+    [Gan_cb_den_ngay] DATETIME,
+    [Cho_phep_gan_cb] BIT DEFAULT 0,
+    [Dang_ky_thi_tu_ngay] DATETIME,
+    [Dang_ky_thi_den_ngay] DATETIME,
+    [Cho_phep_dang_ky_thi] BIT DEFAULT 0,
+    [Dang_ky_phuc_khao_tu_ngay] DATETIME,
+    [Dang_ky_phuc_khao_den_ngay] DATETIME,
+    [Cho_phep_dang_ky_phuc_khao] BIT DEFAULT 0,
+    [Nhap_ket_qua_thi_tu_ngay] DATETIME,
+    [Nhap_ket_qua_thi_den_ngay] DATETIME,
+    [Cho_phep_nhap_ket_qua_thi] BIT DEFAULT 0,
+    [ID_nguon_du_lieu] INT
 )
 GO
 
@@ -605,7 +652,7 @@ CREATE TABLE dbo.[PLAN_KehoachMonChiTiet] (
     [ID_kh_mon] INT,
     [ID_kh_mon_ct] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_kh_tuan] INT,
-    [isTuanThiKetThuc1] BIT NOT NULL DEFAULT 0,
+    [isTuanThiKetThuc1] BIT DEFAULT 0,
     [Ngay_thi] DATETIME,
     [Phan_doan] INT,
     [So_tiet] INT,
@@ -619,10 +666,11 @@ CREATE TABLE dbo.[PLAN_KehoachMonChiTiet] (
 GO
 
 CREATE TABLE dbo.[PLAN_GiaoVienMonDay] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_bm] INT,
     [ID_cb] NVARCHAR(50),
-    [ID_mon] INT NOT NULL PRIMARY KEY,
-    [isDelete] BIT NOT NULL DEFAULT 0
+    [ID_mon] INT,
+    [isDelete] BIT DEFAULT 0
 )
 GO
 
@@ -630,7 +678,7 @@ CREATE TABLE dbo.[MARK_Diem_TC] (
     [ID_diem] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_dt] INT,
     [ID_mon] INT,
-    [ID_sv] INT
+    [ID_sv] NVARCHAR(50)
 )
 GO
 
@@ -640,9 +688,8 @@ CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTao] (
     [ID_dt] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_he] INT,
     [ID_khoa] INT,
-    [isThietKe] BIT NOT NULL DEFAULT 0,
+    [isThietKe] BIT DEFAULT 0,
     [Khoa_hoc] INT,
-    [Ky_thu] INT,
     [Muc_dich] NVARCHAR(MAX),
     [Nien_khoa_ctdt] NVARCHAR(200),
     [So_hoc_trinh] FLOAT,
@@ -651,8 +698,8 @@ CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTao] (
 GO
 
 CREATE TABLE dbo.[ACC_BienLaiThuChiTiet] (
-    [ID_bien_lai] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [ID_bien_lai_sub] INT,
+    [ID_bien_lai] INT,
+    [ID_bien_lai_sub] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_mon] INT,
     [ID_mon_tc] INT,
     [ID_thu_chi] INT,
@@ -665,7 +712,15 @@ CREATE TABLE dbo.[dmMonHocTuongDuong] (
     [ID_mon2] INT,
     [ID_mon_tuong_duong1] INT,
     [ID_mon_tuong_duong2] INT,
-    [ID_tuong_duong] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
+    [ID_tuong_duong] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [So_tin_chi1] FLOAT,
+    [Ty_le1] FLOAT,
+    [So_tin_chi2] FLOAT,
+    [Ty_le2] FLOAT,
+    [So_tin_chi_tuong_duong1] FLOAT,
+    [Ty_le_tuong_duong1] FLOAT,
+    [So_tin_chi_tuong_duong2] FLOAT,
+    [Ty_le_tuong_duong2] FLOAT
 )
 GO
 
@@ -679,18 +734,19 @@ GO
 
 CREATE TABLE dbo.[ACC_BienLaiThu] (
     [Hoc_ky] INT,
-    [Huy_phieu] BIT NOT NULL DEFAULT 0,
+    [Huy_phieu] BIT DEFAULT 0,
     [ID_bien_lai] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [ID_sv] INT,
+    [ID_sv] NVARCHAR(50),
     [Nam_hoc] NVARCHAR(200),
     [Ngay_thu] DATETIME,
-    [Thu_chi] BIT NOT NULL DEFAULT 0
+    [Thu_chi] BIT DEFAULT 0
 )
 GO
 
 CREATE TABLE dbo.[PLAN_LopGhepChiTiet] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_kh_mon] INT,
-    [ID_lop_ghep] INT NOT NULL PRIMARY KEY
+    [ID_lop_ghep] INT
 )
 GO
 
@@ -704,15 +760,16 @@ CREATE TABLE dbo.[ML_XepTKB_SuKien] (
     [ID_phong] INT,
     [ID_su_kien] INT,
     [ID_xep_tkb] INT,
-    [isDa_xep_gv] BIT NOT NULL DEFAULT 0,
-    [isDa_xep_lich] BIT NOT NULL DEFAULT 0,
-    [isDa_xep_phong] BIT NOT NULL DEFAULT 0,
+    [isDa_xep_gv] BIT DEFAULT 0,
+    [isDa_xep_lich] BIT DEFAULT 0,
+    [isDa_xep_phong] BIT DEFAULT 0,
     [So_tiet] INT,
     [Thu] INT,
     [Tiet] INT,
     [Tu_nam] INT,
     [Tu_ngay] DATETIME,
-    [Tu_tuan] INT
+    [Tu_tuan] INT,
+    [Dien_giai] NVARCHAR(MAX)
 )
 GO
 
@@ -727,7 +784,14 @@ CREATE TABLE dbo.[Plan_LopGhep] (
     [ID_kh_mons] NVARCHAR(MAX),
     [ID_lop_ghep] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_lops] NVARCHAR(MAX),
-    [Ten_lop_ghep] NVARCHAR(500)
+    [Ten_lop_ghep] NVARCHAR(500),
+    [ID_phong] INT,
+    [ID_cb] NVARCHAR(50),
+    [So_sv] INT,
+    [So_tiet_tuan] INT,
+    [Tu_tuan] INT,
+    [Den_tuan] INT,
+    [Ca_hoc] INT
 )
 GO
 
@@ -750,8 +814,8 @@ GO
 
 CREATE TABLE dbo.[PLAN_ThongKe_HocLaiCaiThien_TheoCoSo] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Da_mo] BIT NOT NULL DEFAULT 0,
-    [Duyet] BIT NOT NULL DEFAULT 0,
+    [Da_mo] BIT DEFAULT 0,
+    [Duyet] BIT DEFAULT 0,
     [ID_co_so] INT,
     [ID_ky_dang_ky] INT,
     [ID_mon] INT,
@@ -767,8 +831,8 @@ GO
 
 CREATE TABLE dbo.[TCT_DotThi_CanBoCoiThiDuKien] (
     [ID_bm] INT,
-    [ID_dot_thi] INT NOT NULL PRIMARY KEY,
-    [ID_gan_cb] INT,
+    [ID_dot_thi] INT,
+    [ID_gan_cb] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_he] INT,
     [ID_khoa] INT,
     [Ngay_thi] DATETIME,
@@ -785,12 +849,13 @@ CREATE TABLE dbo.[dmTang] (
 GO
 
 CREATE TABLE dbo.[MARK_DiemThi_TC] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Diem_chu] NVARCHAR(200),
     [Diem_thi] FLOAT,
     [Ghi_chu] NVARCHAR(500),
     [Hoc_ky_thi] INT,
-    [ID_diem] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Ky_phu] BIT NOT NULL DEFAULT 0,
+    [ID_diem] INT,
+    [Ky_phu] BIT DEFAULT 0,
     [Lan_thi] INT,
     [Nam_hoc_thi] NVARCHAR(200),
     [TBCMH] FLOAT
@@ -798,24 +863,26 @@ CREATE TABLE dbo.[MARK_DiemThi_TC] (
 GO
 
 CREATE TABLE dbo.[ML_ThamSoGiaoVienPhong] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Ghi_chu] NVARCHAR(500),
     [ID_cb] NVARCHAR(50),
-    [ID_phong] INT NOT NULL PRIMARY KEY
+    [ID_phong] INT
 )
 GO
 
 CREATE TABLE dbo.[ML_ThamSoPhongHocMonHoc] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Ghi_chu] NVARCHAR(500),
     [ID_mon] INT,
-    [ID_phong] INT NOT NULL PRIMARY KEY
+    [ID_phong] INT
 )
 GO
 
 CREATE TABLE dbo.[PLAN_KeHoachLop] (
-    [ID_kh_lop] INT,
+    [ID_kh_lop] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_kh_tuan] INT,
     [ID_ky_hieu] INT,
-    [ID_lop] INT NOT NULL PRIMARY KEY
+    [ID_lop] INT
 )
 GO
 
@@ -827,12 +894,12 @@ CREATE TABLE dbo.[TCT_PhanLoaiDoiTuongThi] (
 GO
 
 CREATE TABLE dbo.[dmKeHoachKyHieu] (
-    [bgColor] NVARCHAR(200),
+    [bgColor] INT,
     [ID_ky_hieu] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_loai_ke_hoach] INT,
     [Ky_hieu] NVARCHAR(200),
     [Ten_ky_hieu] NVARCHAR(500),
-    [txtColor] NVARCHAR(200)
+    [txtColor] INT
 )
 GO
 
@@ -843,7 +910,7 @@ CREATE TABLE dbo.[PLAN_NgayNghiLe] (
 GO
 
 CREATE TABLE dbo.[Plan_ThongBao_NguoiNhan] (
-    [Da_doc] BIT NOT NULL DEFAULT 0,
+    [Da_doc] BIT DEFAULT 0,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_cb_nhan] NVARCHAR(50),
     [ID_thong_bao] INT,
@@ -854,15 +921,15 @@ GO
 CREATE TABLE dbo.[STU_DanhSachKhongThi] (
     [Hoc_ky] INT,
     [ID_mon] INT,
-    [ID_sv] INT,
-    [Ky_phu] BIT NOT NULL DEFAULT 0,
+    [ID_sv] NVARCHAR(50),
+    [Ky_phu] BIT DEFAULT 0,
     [Ly_do_hoc_phi] NVARCHAR(500),
     [Nam_hoc] NVARCHAR(200)
 )
 GO
 
 CREATE TABLE dbo.[ACC_TongHopCongNoHocPhi] (
-    [ID_sv] INT,
+    [ID_sv] NVARCHAR(50),
     [Thieu_thua] FLOAT
 )
 GO
@@ -886,29 +953,32 @@ GO
 CREATE TABLE dbo.[TCT_DsDoiTuongDuThi] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Dot_hoc] INT,
-    [Duyet] BIT NOT NULL DEFAULT 0,
+    [Duyet] BIT DEFAULT 0,
     [Hoc_ky] INT,
     [ID_dot_thi] INT,
     [ID_loai_doi_tuong_thi] INT,
     [ID_lop_tc] INT,
     [ID_mon] INT,
-    [ID_sv] INT,
+    [ID_sv] NVARCHAR(50),
     [Ly_do] NVARCHAR(500),
     [Nam_hoc] NVARCHAR(200),
-    [Noi_dung] NVARCHAR(MAX)
+    [Noi_dung] NVARCHAR(MAX),
+    [Ghi_chu] NVARCHAR(500),
+    [So_tin_chi] FLOAT
 )
 GO
 
 CREATE TABLE dbo.[ML_XepTKB_LopTinChi] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_lop_tc] INT,
     [ID_lops] NVARCHAR(MAX),
-    [ID_xep_tkb] INT NOT NULL PRIMARY KEY
+    [ID_xep_tkb] INT
 )
 GO
 
 CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTaoKienThuc] (
     [ID_kien_thuc] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [La_hoc_phan_chuyen_mon] BIT NOT NULL DEFAULT 0,
+    [La_hoc_phan_chuyen_mon] BIT DEFAULT 0,
     [Ten_kien_thuc] NVARCHAR(500)
 )
 GO
@@ -924,11 +994,12 @@ CREATE TABLE dbo.[TCT_KyHieuGioThi] (
 GO
 
 CREATE TABLE dbo.[MARK_DiemThanhPhan_TC] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Diem] FLOAT,
     [Hoc_ky_TP] INT,
     [ID_diem] INT,
-    [ID_thanh_phan] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Ky_phu] BIT NOT NULL DEFAULT 0,
+    [ID_thanh_phan] INT,
+    [Ky_phu] BIT DEFAULT 0,
     [Nam_hoc_TP] NVARCHAR(200),
     [Nhom] INT,
     [Ty_le_nhom] FLOAT
@@ -939,24 +1010,26 @@ CREATE TABLE dbo.[ML_ThamSoPhongBans] (
     [Den_ngay] DATETIME,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_phong] INT,
-    [isGiai_doan] BIT NOT NULL DEFAULT 0,
+    [isGiai_doan] BIT DEFAULT 0,
     [TT] INT,
-    [Tu_ngay] DATETIME
+    [Tu_ngay] DATETIME,
+    [Json] NVARCHAR(MAX),
+    [Ghi_chu] NVARCHAR(500)
 )
 GO
 
 CREATE TABLE dbo.[dmLoaiPhong] (
     [ID_loai_phong] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Ten_loai_phong] NVARCHAR(500),
-    [Thuc_hanh] BIT NOT NULL DEFAULT 0
+    [Thuc_hanh] BIT DEFAULT 0
 )
 GO
 
 CREATE TABLE dbo.[dmLoaiThuChi] (
-    [Hoc_lai] BIT NOT NULL DEFAULT 0,
+    [Hoc_lai] INT,
     [ID_thu_chi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Thi_cai_thien] BIT NOT NULL DEFAULT 0,
-    [Thi_lai] BIT NOT NULL DEFAULT 0
+    [Thi_cai_thien] BIT DEFAULT 0,
+    [Thi_lai] BIT DEFAULT 0
 )
 GO
 
@@ -966,7 +1039,8 @@ CREATE TABLE dbo.[MARK_MonChaCon] (
     [ID_mon_cha] INT,
     [ID_mon_con] INT,
     [So_tin_chi_mon_con] FLOAT,
-    [Ty_le] FLOAT
+    [Ty_le] FLOAT,
+    [So_tin_chi_mon_cha] FLOAT
 )
 GO
 
@@ -974,9 +1048,11 @@ CREATE TABLE dbo.[ML_ThamSoGiaoVienUuTiens] (
     [Den_ngay] DATETIME,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_cb] NVARCHAR(50),
-    [isGiai_doan] BIT NOT NULL DEFAULT 0,
+    [isGiai_doan] BIT DEFAULT 0,
     [TT] INT,
-    [Tu_ngay] DATETIME
+    [Tu_ngay] DATETIME,
+    [Json] NVARCHAR(MAX),
+    [Ghi_chu] NVARCHAR(500)
 )
 GO
 
@@ -1013,12 +1089,13 @@ CREATE TABLE dbo.[PLAN_QuyDinhTenLopTinChi_TC] (
 GO
 
 CREATE TABLE dbo.[PLAN_ThietLapThongTinXepLichHocFieldName] (
-    [Caption] NVARCHAR(200),
+    [Caption] NVARCHAR(500),
     [FieldName] NVARCHAR(200),
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [isEdit] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
     [TT] INT,
-    [UserID] NVARCHAR(50)
+    [UserID] NVARCHAR(50),
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
 )
 GO
 
@@ -1033,22 +1110,22 @@ CREATE TABLE dbo.[dmGioHocRangBuoc] (
     [ID_he] INT,
     [Nam_hoc] NVARCHAR(200),
     [Tiet] INT,
-    [TimeEnd] DATETIME,
-    [TimeEndPractice] DATETIME,
-    [TimeStart] DATETIME,
-    [TimeStartPractice] DATETIME
+    [TimeEnd] TIME,
+    [TimeEndPractice] TIME,
+    [TimeStart] TIME,
+    [TimeStartPractice] TIME
 )
 GO
 
 CREATE TABLE dbo.[dmLoaiTiet] (
     [ID_loai_tiet] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [isActive] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
     [Ten_loai] NVARCHAR(500)
 )
 GO
 
 CREATE TABLE dbo.[dmThanhPhanMon] (
-    [Chuyen_can] BIT NOT NULL DEFAULT 0,
+    [Chuyen_can] BIT DEFAULT 0,
     [ID_thanh_phan] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Ky_hieu] NVARCHAR(200),
     [Ten_thanh_phan] NVARCHAR(500)
@@ -1059,14 +1136,16 @@ CREATE TABLE dbo.[ML_ThamSoMonUuTiens] (
     [Den_ngay] DATETIME,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_mon] INT,
-    [isGiai_doan] BIT NOT NULL DEFAULT 0,
+    [isGiai_doan] BIT DEFAULT 0,
     [TT] INT,
-    [Tu_ngay] DATETIME
+    [Tu_ngay] DATETIME,
+    [Json] NVARCHAR(MAX),
+    [Ghi_chu] NVARCHAR(500)
 )
 GO
 
 CREATE TABLE dbo.[Plan_DangKyMoKhoaTKB] (
-    [Duyet] BIT NOT NULL DEFAULT 0,
+    [Duyet] BIT DEFAULT 0,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_cb_xu_ly] NVARCHAR(50),
     [ID_cb_yeu_cau] NVARCHAR(50),
@@ -1095,7 +1174,7 @@ GO
 CREATE TABLE dbo.[Plan_QuetLichSinhVien] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_lop_tc] INT,
-    [ID_sv] INT,
+    [ID_sv] NVARCHAR(50),
     [Ket_qua] NVARCHAR(200),
     [Ngay_quet] DATETIME
 )
@@ -1110,7 +1189,8 @@ CREATE TABLE dbo.[PLAN_QuyDinhSoTinChiChiTiet_TC] (
 GO
 
 CREATE TABLE dbo.[TCT_DotThi_CanBoCoiThiDuKienDonVi_DinhMuc] (
-    [ID_dot_thi] INT NOT NULL PRIMARY KEY,
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_dot_thi] INT,
     [ID_dv] INT,
     [So_luong] INT
 )
@@ -1118,7 +1198,7 @@ GO
 
 CREATE TABLE dbo.[dmLoaiDoiTuongGiangDay] (
     [ID_loai_doi_tuong] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [isActive] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
     [Ten_loai] NVARCHAR(500)
 )
 GO
@@ -1138,30 +1218,63 @@ CREATE TABLE dbo.[dmTrangThaiHoc] (
 GO
 
 CREATE TABLE dbo.[ML_ThamSoGiaoVienBans] (
-    [ID_cb] NVARCHAR(50)
+    [ID_cb] NVARCHAR(50),
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [TT] INT,
+    [isGiai_doan] BIT DEFAULT 0,
+    [Tu_ngay] DATETIME,
+    [Den_ngay] DATETIME,
+    [Json] NVARCHAR(MAX),
+    [Ghi_chu] NVARCHAR(500)
 )
 GO
 
 CREATE TABLE dbo.[PLAN_GanCanBoCoiThiDuKienFieldName] (
-    [Caption] NVARCHAR(200),
+    [Caption] NVARCHAR(500),
     [FieldName] NVARCHAR(200),
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [isEdit] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
     [TT] INT,
-    [UserID] NVARCHAR(50)
+    [UserID] NVARCHAR(50),
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
 )
 GO
 
 CREATE TABLE dbo.[PLAN_KeHoach_Nganh_ThucTap] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_he] INT,
-    [ID_nganh] INT NOT NULL PRIMARY KEY,
+    [ID_nganh] INT,
     [Nam_thu] INT
 )
 GO
 
 CREATE TABLE dbo.[PLAN_QuyDinhSoTinChi_TC] (
     [ID_quy_dinh_dang_ky] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Ky_dang_ky] INT
+    [Ky_dang_ky] INT,
+    [ID_he] INT,
+    [ID_khoa] INT,
+    [Khoa_hoc] INT,
+    [ID_chuyen_nganh] INT,
+    [So_hoc_trinh_max_bt] FLOAT,
+    [So_hoc_trinh_max_yeu] FLOAT,
+    [So_hoc_trinh_min_bt] FLOAT,
+    [So_hoc_trinh_min_yeu] FLOAT,
+    [So_hoc_trinh_option_bt] FLOAT,
+    [So_hoc_trinh_option_yeu] FLOAT,
+    [So_tien_no_toi_da] FLOAT,
+    [KiemTra_So_hoc_trinh_max_bt] BIT DEFAULT 0,
+    [KiemTra_So_hoc_trinh_max_yeu] BIT DEFAULT 0,
+    [KiemTra_So_hoc_trinh_min_bt] BIT DEFAULT 0,
+    [KiemTra_So_hoc_trinh_min_yeu] BIT DEFAULT 0,
+    [Check_tai_chinh] BIT DEFAULT 0,
+    [Cho_phep_can_bo_dang_ky] BIT DEFAULT 0,
+    [Tu_ngay1] DATETIME,
+    [Den_ngay1] DATETIME,
+    [Tu_ngay2] DATETIME,
+    [Den_ngay2] DATETIME,
+    [Can_bo_dang_ky_tu_ngay] DATETIME,
+    [Can_bo_dang_ky_den_ngay] DATETIME,
+    [Mo_ta] NVARCHAR(500)
 )
 GO
 
@@ -1223,10 +1336,11 @@ CREATE TABLE dbo.[PLAN_SuKienKhacTinChi_TC] (
 GO
 
 CREATE TABLE dbo.[plan_sukientinchi_TC_khaubai] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_cb] NVARCHAR(50),
     [ID_cb_2] NVARCHAR(50),
     [ID_cb_3] NVARCHAR(50),
-    [ID_khau_bai] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_khau_bai] INT,
     [ID_phong_lich_giang] INT,
     [ID_su_kien] INT,
     [So_tiet_lt] INT,
@@ -1253,7 +1367,7 @@ CREATE TABLE dbo.[Plan_ThietLapThongTinDangKy_TC_Sub] (
     [ID_lops] NVARCHAR(MAX),
     [ID_nganhs] NVARCHAR(MAX),
     [ID_svs] NVARCHAR(MAX),
-    [isDelete] BIT NOT NULL DEFAULT 0,
+    [isDelete] BIT DEFAULT 0,
     [Khoa_hocs] NVARCHAR(MAX)
 )
 GO
@@ -1291,24 +1405,28 @@ CREATE TABLE dbo.[STU_ChuyenNganh] (
 GO
 
 CREATE TABLE dbo.[dmLoaiRangBuoc] (
-    [Loai_rang_buoc] INT NOT NULL PRIMARY KEY
+    [Loai_rang_buoc] INT NOT NULL PRIMARY KEY,
+    [Ten_rang_buoc] NVARCHAR(200)
 )
 GO
 
 CREATE TABLE dbo.[dmPhongHocFieldName] (
-    [Caption] NVARCHAR(200),
+    [Caption] NVARCHAR(500),
     [FieldName] NVARCHAR(200),
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [isEdit] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
     [TT] INT,
-    [UserID] NVARCHAR(50)
+    [UserID] NVARCHAR(50),
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
 )
 GO
 
 CREATE TABLE dbo.[dmThamSoHeThong] (
     [Gia_tri] NVARCHAR(500),
     [ID_ph] INT,
-    [ID_tham_so] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
+    [ID_tham_so] NVARCHAR(100) NOT NULL PRIMARY KEY,
+    [Ten_tham_so] NVARCHAR(500),
+    [Ghi_chu] NVARCHAR(500)
 )
 GO
 
@@ -1329,21 +1447,30 @@ GO
 CREATE TABLE dbo.[Mark_ToChucThiChiTiet_NienChe] (
     [ID_giao_vien] NVARCHAR(50),
     [ID_phong] INT,
-    [ID_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [ID_thi_ct] INT
+    [ID_thi] INT,
+    [ID_thi_ct] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
 )
 GO
 
 CREATE TABLE dbo.[ML_ThamSoKhacs] (
     [Gia_tri] FLOAT,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [Toan_tu] NVARCHAR(200)
+    [isActive] BIT DEFAULT 0,
+    [Toan_tu] NVARCHAR(200),
+    [Ten_tham_so] NVARCHAR(200),
+    [Mo_ta] NVARCHAR(MAX),
+    [Kieu_du_lieu] NVARCHAR(50)
 )
 GO
 
 CREATE TABLE dbo.[ML_ThamSoMonThongKes] (
-    [ID_mon] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_mon] INT,
+    [Json_thus] NVARCHAR(MAX),
+    [Json_tiets] NVARCHAR(MAX),
+    [Json_giao_viens] NVARCHAR(MAX),
+    [Json_phongs] NVARCHAR(MAX),
+    [Json_thu_tiets] NVARCHAR(MAX)
 )
 GO
 
@@ -1355,31 +1482,38 @@ CREATE TABLE dbo.[PLAN_BoMon] (
 GO
 
 CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTao_PhongHocUT] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_dt] INT,
-    [ID_phong] INT NOT NULL PRIMARY KEY
+    [ID_phong] INT
 )
 GO
 
 CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTaoFieldName] (
-    [Caption] NVARCHAR(200),
+    [Caption] NVARCHAR(500),
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [isEdit] BIT NOT NULL DEFAULT 0,
-    [UserID] NVARCHAR(50)
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
+    [UserID] NVARCHAR(50),
+    [FieldName] NVARCHAR(200),
+    [TT] INT
 )
 GO
 
 CREATE TABLE dbo.[PLAN_DM_MonHoc_PhongThucHanh] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_mon] INT,
-    [ID_phong] INT NOT NULL PRIMARY KEY
+    [ID_phong] INT
 )
 GO
 
 CREATE TABLE dbo.[PLAN_HocKyDangKyDuKien_TC] (
-    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Dot] INT,
     [Ky_dang_ky] INT,
-    [Ky_dang_ky_du_kien] INT
+    [Ky_dang_ky_du_kien] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Mo_ta_chi_tiet] NVARCHAR(MAX),
+    [Chon_dang_ky] BIT DEFAULT 0,
+    [Tu_ngay] DATETIME,
+    [Den_ngay] DATETIME
 )
 GO
 
@@ -1392,7 +1526,8 @@ CREATE TABLE dbo.[PLAN_KhoaHoc_CaHoc] (
 GO
 
 CREATE TABLE dbo.[PLAN_MonNgoaiKeHoach] (
-    [ID_mon] INT NOT NULL PRIMARY KEY,
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_mon] INT,
     [Ky_dang_ky] INT
 )
 GO
@@ -1410,37 +1545,40 @@ CREATE TABLE dbo.[PLAN_MuonPhongHoc] (
 GO
 
 CREATE TABLE dbo.[PLAN_ThietLapThongTinChonMonKeHoachMonFieldName] (
-    [Caption] NVARCHAR(200),
+    [Caption] NVARCHAR(500),
     [FieldName] NVARCHAR(200),
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [isEdit] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
     [TT] INT,
-    [UserID] NVARCHAR(50)
+    [UserID] NVARCHAR(50),
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
 )
 GO
 
 CREATE TABLE dbo.[PLAN_ThietLapThongTinKeHoachMonFieldName] (
-    [Caption] NVARCHAR(200),
+    [Caption] NVARCHAR(500),
     [FieldName] NVARCHAR(200),
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [isEdit] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
     [TT] INT,
-    [UserID] NVARCHAR(50)
+    [UserID] NVARCHAR(50),
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
 )
 GO
 
 CREATE TABLE dbo.[PLAN_ThietLapThongTinLopTinChiFieldName] (
-    [Caption] NVARCHAR(200),
+    [Caption] NVARCHAR(500),
     [FieldName] NVARCHAR(200),
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [isEdit] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
     [TT] INT,
-    [UserID] NVARCHAR(50)
+    [UserID] NVARCHAR(50),
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
 )
 GO
 
 CREATE TABLE dbo.[PLAN_TinhChatDangKy] (
-    [Active] BIT NOT NULL DEFAULT 0,
+    [Active] BIT DEFAULT 0,
     [Diem_chus] NVARCHAR(MAX),
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Ten_loai] NVARCHAR(500)
@@ -1448,12 +1586,13 @@ CREATE TABLE dbo.[PLAN_TinhChatDangKy] (
 GO
 
 CREATE TABLE dbo.[PLAN_XemNhanhThoiKhoaBieuFieldName] (
-    [Caption] NVARCHAR(200),
+    [Caption] NVARCHAR(500),
     [FieldName] NVARCHAR(200),
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [isEdit] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
     [TT] INT,
-    [UserID] NVARCHAR(50)
+    [UserID] NVARCHAR(50),
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
 )
 GO
 
@@ -1461,20 +1600,21 @@ CREATE TABLE dbo.[STU_HocLaiCaiThien] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Hoc_ky] INT,
     [ID_mon] INT,
-    [ID_sv] INT,
-    [IsHocLai] BIT NOT NULL DEFAULT 0,
+    [ID_sv] NVARCHAR(50),
+    [IsHocLai] BIT DEFAULT 0,
     [Ky_dang_ky] INT,
     [Nam_hoc] NVARCHAR(200)
 )
 GO
 
 CREATE TABLE dbo.[TCT_XepLichThiFieldName] (
-    [Caption] NVARCHAR(200),
+    [Caption] NVARCHAR(500),
     [FieldName] NVARCHAR(200),
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [isEdit] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
     [TT] INT,
-    [UserID] NVARCHAR(50)
+    [UserID] NVARCHAR(50),
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
 )
 GO
 
@@ -1486,14 +1626,14 @@ GO
 
 CREATE TABLE dbo.[ACC_TongHopCongNoHocPhiTheoKy] (
     [Hoc_ky] INT,
-    [ID_sv] INT,
+    [ID_sv] NVARCHAR(50),
     [Nam_hoc] NVARCHAR(200),
     [Thieu_thua] FLOAT
 )
 GO
 
 CREATE TABLE dbo.[ACC_TongHopCongNoHocPhiTheoNgay] (
-    [ID_sv] INT,
+    [ID_sv] NVARCHAR(50),
     [Ngay_tong_hop] DATETIME
 )
 GO
@@ -1540,18 +1680,28 @@ GO
 
 CREATE TABLE dbo.[dmPhanLoaiKyDangKy] (
     [ID_phan_loai] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [isActive] BIT NOT NULL DEFAULT 0,
+    [isActive] BIT DEFAULT 0,
     [Ten_phan_loai] NVARCHAR(500)
 )
 GO
 
 CREATE TABLE dbo.[ML_ThamSoGiaoVienThongKes] (
-    [ID_cb] NVARCHAR(50)
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_cb] NVARCHAR(50),
+    [Json_thus] NVARCHAR(MAX),
+    [Json_tiets] NVARCHAR(MAX),
+    [Json_phongs] NVARCHAR(MAX),
+    [Json_mons] NVARCHAR(MAX)
 )
 GO
 
 CREATE TABLE dbo.[ML_ThamSoPhongThongKes] (
-    [ID_phong] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_phong] INT,
+    [Json_thus] NVARCHAR(MAX),
+    [Json_tiets] NVARCHAR(MAX),
+    [Json_giao_viens] NVARCHAR(MAX),
+    [Json_mons] NVARCHAR(MAX)
 )
 GO
 
@@ -1565,15 +1715,22 @@ GO
 CREATE TABLE dbo.[Plan_ThamSoDanhGiaThichNghi] (
     [Gia_tri] FLOAT,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [Toan_tu] NVARCHAR(200)
+    [isActive] BIT DEFAULT 0,
+    [Toan_tu] NVARCHAR(200),
+    [Ten_tham_so] NVARCHAR(200),
+    [Mo_ta] NVARCHAR(MAX),
+    [Kieu_du_lieu] NVARCHAR(50)
 )
 GO
 
 CREATE TABLE dbo.[Plan_ThamSoDiTruyen] (
     [Gia_tri] FLOAT,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Toan_tu] NVARCHAR(200)
+    [Toan_tu] NVARCHAR(200),
+    [Ten_tham_so] NVARCHAR(200),
+    [Mo_ta] NVARCHAR(MAX),
+    [Kieu_du_lieu] NVARCHAR(50),
+    [isActive] BIT DEFAULT 0
 )
 GO
 
@@ -1586,15 +1743,19 @@ CREATE TABLE dbo.[Plan_ThamSoHocHoiChiTiet] (
     [ID_tham_so_hoc_hoi] INT,
     [ten_lop_tc] NVARCHAR(500),
     [Thu] INT,
-    [Tiet] INT
+    [Tiet] INT,
+    [ID_mon] INT
 )
 GO
 
 CREATE TABLE dbo.[PLAN_ThamSoTuDong] (
     [Gia_tri] FLOAT,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [isActive] BIT NOT NULL DEFAULT 0,
-    [Toan_tu] NVARCHAR(200)
+    [isActive] BIT DEFAULT 0,
+    [Toan_tu] NVARCHAR(200),
+    [Ten_tham_so] NVARCHAR(200),
+    [Mo_ta] NVARCHAR(MAX),
+    [Kieu_du_lieu] NVARCHAR(50)
 )
 GO
 
@@ -1615,7 +1776,7 @@ GO
 
 CREATE TABLE dbo.[STU_DanhSachNganh2] (
     [ID_dt] INT,
-    [ID_sv] INT
+    [ID_sv] NVARCHAR(50)
 )
 GO
 
@@ -1645,17 +1806,19 @@ CREATE TABLE dbo.[STU_Nganh] (
 GO
 
 CREATE TABLE dbo.[SYS_ThamSoHeThong] (
-    [Active] BIT NOT NULL DEFAULT 0,
+    [Active] BIT DEFAULT 0,
     [Ghi_chu] NVARCHAR(500),
     [Gia_tri] NVARCHAR(500),
     [ID_ph] INT,
-    [ID_tham_so] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_tham_so] NVARCHAR(100) NOT NULL PRIMARY KEY,
     [Ten_tham_so] NVARCHAR(500)
 )
 GO
 
 CREATE TABLE dbo.[ACC_BienLaiThietLap] (
-    [ID_he] INT
+    [ID_he] INT,
+    [isCheckCongNoDangKyTrenPM] BIT DEFAULT 0,
+    [CongNoToiDaKhiDangKy] FLOAT
 )
 GO
 
@@ -1666,12 +1829,13 @@ CREATE TABLE dbo.[dmBaoCaoTieuDe] (
 GO
 
 CREATE TABLE dbo.[dmBienLaiThietLap] (
-    [Cho_phep_nop_online] BIT NOT NULL DEFAULT 0,
+    [Cho_phep_nop_online] BIT DEFAULT 0,
     [Den_ngay_nop] DATETIME,
     [ID_he] INT,
-    [Thu_hoc_phi] BIT NOT NULL DEFAULT 0,
-    [Thu_khoan_khac] BIT NOT NULL DEFAULT 0,
-    [Tu_ngay_nop] DATETIME
+    [Thu_hoc_phi] BIT DEFAULT 0,
+    [Thu_khoan_khac] BIT DEFAULT 0,
+    [Tu_ngay_nop] DATETIME,
+    [Log] NVARCHAR(MAX)
 )
 GO
 
@@ -1722,7 +1886,10 @@ CREATE TABLE dbo.[dmHocVi] (
 GO
 
 CREATE TABLE dbo.[dmLoaiLopTC] (
-    [isActive] BIT NOT NULL DEFAULT 0
+    [isActive] BIT DEFAULT 0,
+    [ID_loai_lop] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Ky_hieu] NVARCHAR(50),
+    [Ten_loai] NVARCHAR(200)
 )
 GO
 
@@ -1748,7 +1915,7 @@ GO
 CREATE TABLE dbo.[Log_DangKy_TC] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Date] DATETIME,
-    [ID_sv] INT
+    [ID_sv] NVARCHAR(50)
 )
 GO
 
@@ -1761,7 +1928,7 @@ GO
 
 CREATE TABLE dbo.[MARK_QuyetDinhThoiHocChiTiet] (
     [ID_qd] INT,
-    [ID_sv] INT
+    [ID_sv] NVARCHAR(50)
 )
 GO
 
@@ -1822,7 +1989,8 @@ CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTaoRangBuoc] (
 GO
 
 CREATE TABLE dbo.[PLAN_ChuyenNganhHep_Mon] (
-    [ID_chuyen_nganh_hep] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_chuyen_nganh_hep] INT,
     [ID_mon_dt] INT
 )
 GO
@@ -1834,7 +2002,8 @@ GO
 
 CREATE TABLE dbo.[PLAN_HocHam] (
     [ID_hoc_ham] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Ma_hoc_ham] NVARCHAR(200)
+    [Ma_hoc_ham] NVARCHAR(200),
+    [Ten_hoc_ham] NVARCHAR(200)
 )
 GO
 
@@ -1846,8 +2015,9 @@ CREATE TABLE dbo.[PLAN_HocVi] (
 GO
 
 CREATE TABLE dbo.[PLAN_PhamViDangKyLop_TC] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_lop] INT,
-    [ID_lop_tc] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
+    [ID_lop_tc] INT
 )
 GO
 
@@ -1874,7 +2044,7 @@ GO
 CREATE TABLE dbo.[STU_DanhSachLopTinChi_DuKien] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_lop_tc] INT,
-    [ID_sv] INT,
+    [ID_sv] NVARCHAR(50),
     [Ky_dang_ky_du_kien] INT
 )
 GO
@@ -1886,7 +2056,7 @@ CREATE TABLE dbo.[STU_GioiTinh] (
 GO
 
 CREATE TABLE dbo.[STU_NhatKyTheoDoiLop] (
-    [DiHocCTSVNhap] BIT NOT NULL DEFAULT 0,
+    [DiHocCTSVNhap] BIT DEFAULT 0,
     [ID_SuKien_TC] INT
 )
 GO
@@ -1919,12 +2089,12 @@ GO
 CREATE TABLE dbo.[SYS_VaiTroQuyen] (
     [ID_quyen] INT,
     [ID_vai_tro] INT,
-    [Them] BIT NOT NULL DEFAULT 0,
+    [Them] BIT DEFAULT 0,
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Xem] BIT NOT NULL DEFAULT 0,
-    [Sua] BIT NOT NULL DEFAULT 0,
-    [Xoa] BIT NOT NULL DEFAULT 0,
-    [In_an] BIT NOT NULL DEFAULT 0
+    [Xem] BIT DEFAULT 0,
+    [Sua] BIT DEFAULT 0,
+    [Xoa] BIT DEFAULT 0,
+    [In_an] BIT DEFAULT 0
 )
 GO
 
@@ -1953,5 +2123,49 @@ CREATE TABLE dbo.[SYS_Quyen] (
     [ID_quyen] INT NOT NULL PRIMARY KEY,
     [ID_phan_he] INT,
     [Ten_quyen] NVARCHAR(200)
+)
+GO
+
+CREATE TABLE dbo.[PLAN_ThemLopTinChiVALLALINFieldName] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [FieldName] NVARCHAR(200),
+    [Caption] NVARCHAR(500),
+    [TT] INT,
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
+    [UserID] NVARCHAR(50)
+)
+GO
+
+CREATE TABLE dbo.[SYS_BaoCaoTieuDe] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_dv] NVARCHAR(50),
+    [UserID] NVARCHAR(50),
+    [Tieu_de_ten_bo] NVARCHAR(200),
+    [Tieu_de_Ten_truong] NVARCHAR(200),
+    [Tieu_de_chuc_danh1] NVARCHAR(200),
+    [Tieu_de_chuc_danh2] NVARCHAR(200),
+    [Tieu_de_chuc_danh3] NVARCHAR(200),
+    [Tieu_de_chuc_danh4] NVARCHAR(200),
+    [Tieu_de_nguoi_ky1] NVARCHAR(200),
+    [Tieu_de_nguoi_ky2] NVARCHAR(200),
+    [Tieu_de_nguoi_ky3] NVARCHAR(200),
+    [Tieu_de_nguoi_ky4] NVARCHAR(200),
+    [Tieu_de_noi_ky] NVARCHAR(200)
+)
+GO
+
+CREATE TABLE dbo.[PLAN_Sukiens] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_kh_mon] INT,
+    [ID_kh_tuan] INT,
+    [Thu] INT,
+    [Tiet] INT,
+    [So_tiet] INT,
+    [ID_phong] INT,
+    [ID_cb] NVARCHAR(50),
+    [Ca_hoc] INT,
+    [Top_thu] INT,
+    [Da_xep_lich] BIT DEFAULT 0
 )
 GO

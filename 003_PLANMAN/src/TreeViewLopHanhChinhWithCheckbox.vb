@@ -67,6 +67,7 @@ Public Class TreeViewLopHanhChinhWithCheckbox
                     mKhoa_hoc = CInt(dtLop.Rows(i)("Khoa_hoc").ToString)
                     mID_chuyen_nganh = CInt(dtLop.Rows(i)("ID_chuyen_nganh").ToString)
                     mID_lop = dtLop.Rows(i)("ID_lop")
+                    Ten_lop = dtLop.Rows(i)("Ten_lop").ToString
                 End If
             Next
         End If
@@ -241,6 +242,7 @@ TTT5:
 #End Region
 
 #Region "THUỘC TÍNH"
+    Public Property Ten_lop As String = ""
     Public Property dtLop As DataTable
         Set(value As DataTable)
             mdtLop = value

@@ -1,4 +1,4 @@
-Imports TELVILIOConnect
+Imports ESSConnect
 
 Public Class TreeViewPhongHoc
     Private mdtPhongHoc As DataTable

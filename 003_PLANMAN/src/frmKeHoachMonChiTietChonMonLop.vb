@@ -330,7 +330,7 @@ Public Class frmKeHoachMonChiTietChonMonLop
                     End If
                 End If
             Next
-            Dim frm As New frmThietLapThongTinFieldName(mTableFileName)
+            Dim frm As New lorlaVia_ChuongTrinhDaoTaoFieldName(mTableFileName)
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
             ' CBool(Nothing) is False, so if the dialog leaves Tag unset the grids are not

@@ -4,7 +4,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraReports.UI
 Imports TELVILIO.Objects
-Imports TELVILIOConnect
+Imports ESSConnect
 Imports TorvoLor.rptKeHoachMonHoc
 Imports TELVILIO.Utilities
 Imports TELVILIO.Bussines

@@ -147,7 +147,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 End If
             Next
 
-            Dim frm As New frmThietLapThongTinFieldName(mTableFileName)
+            Dim frm As New lorlaVia_ChuongTrinhDaoTaoFieldName(mTableFileName)
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
             ' A true Tag from the settings dialog triggers re-applying the settings to the grid.

@@ -293,7 +293,7 @@ WHERE c.Huy_lop = 0 AND a.Huy_dang_ky = 0 AND c.ID_lop_lt > 0 AND c.ID_lop_lt = 
                     Connect.Execute($"INSERT INTO {mTableFileName}(FieldName,Caption,TT,isActive,isEdit,UserID) VALUES (N'{col.FieldName.Replace("'", "''")}',N'{col.Caption.Replace("'", "''")}',0,{TT},{isActive},'{gobjUser.UserID}')")
                 End If
             Next
-            Dim frm As New frmThietLapThongTinFieldName(mTableFileName)
+            Dim frm As New lorlaVia_ChuongTrinhDaoTaoFieldName(mTableFileName)
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
             If frm.Tag Then

@@ -8,7 +8,7 @@ Imports DevExpress.XtraGrid.Views.BandedGrid
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraSplashScreen
 Imports TELVILIO.Business
-Imports TELVILIOConnect
+Imports ESSConnect
 
 Partial Public Class lorlaVia_ChiaSoLuongPhong
     Inherits System.Windows.Forms.Form
@@ -43,7 +43,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                 ' Existing rooms for this exam, subject, component and group are removed with
                 ' their candidates before rooms are rebuilt. A second run therefore replaces the
                 ' rooms and does not add to them.
-                dt = Connect.SelectTable("SELECT * FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & drMon("ID_dot_thi") & " AND ID_mons = " & drMon("ID_mons") & " AND ID_thanh_phan_thi = " & drMon("ID_thanh_phan_thi") & " AND [Group] = " & drMon("Group"), False, TELVILIOConnect.CacheConnect.CacheExpiryTime.Custom)
+                dt = Connect.SelectTable("SELECT * FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & drMon("ID_dot_thi") & " AND ID_mons = " & drMon("ID_mons") & " AND ID_thanh_phan_thi = " & drMon("ID_thanh_phan_thi") & " AND [Group] = " & drMon("Group"), False, ESSConnect.CacheConnect.CacheExpiryTime.Custom)
                 If dt.Rows.Count > 0 Then
                     Dim sIDPhong = GetTableList(dt, "ID_dot_thi_phong")
                     Connect.Execute($"DELETE TCT_DotThi_Phong WHERE ID_dot_thi_phong IN ({sIDPhong})" + vbCrLf + $"DELETE TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN ({sIDPhong})")
@@ -68,7 +68,7 @@ PLAN_LopTinChi_TC f ON f.ID_lop_tc = b.ID_lop_tc
 WHERE c.Trang_thai IN(0,4) AND a.ID_dot_thi = {0} AND a.ID_mon = {1} AND a.ID_thanh_phan_thi = {2} AND a.[Group] = {3}
 " & Dieu_kien_du_thi & "
 ) x ORDER BY x.Ten_lop_hp", drMon("ID_dot_thi"), drMon("ID_mons"), drMon("ID_thanh_phan_thi"), drMon("Group"))
-                Dim dtSV = Connect.SelectTable(sSql, False, TELVILIOConnect.CacheConnect.CacheExpiryTime.Custom)
+                Dim dtSV = Connect.SelectTable(sSql, False, ESSConnect.CacheConnect.CacheExpiryTime.Custom)
                 ' There is one room per distinct credit class. With no eligible students, no room
                 ' is created and the plan is set to 0 rooms and a maximum size of 0.
                 Dim dtLHP = dtSV.DefaultView.ToTable(True, "ID_lop_tc")

@@ -6,7 +6,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraSplashScreen
 Imports TELVILIO.Business
 Imports TELVILIO.DBManager
-Imports TELVILIOConnect
+Imports ESSConnect
 Imports TorvoLor
 Imports TELVILIOUtility
 Imports Newtonsoft.Json

@@ -3,12 +3,25 @@ Imports ESSConnect
 
 
 Public Class lorlaVia_ChuongTrinhDaoTaoFieldName
+    Private ReadOnly mTableName As String = "PLAN_ChuongTrinhDaoTaoFieldName"
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' The same settings for another per-user field table.
+    ''' </summary>
+    Public Sub New(ByVal tableName As String)
+        Me.New()
+        mTableName = tableName
+    End Sub
     Private Sub lorlaVia_ChuongTrinhDaoTaoFieldName_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Tag = False
         Dim strSQL = ""
         ' CaptionOld keeps the stored name so that a caption cleared in the grid can fall back to
         ' it when saving.
-        strSQL = String.Format("SELECT a.*, a.Caption as CaptionOld FROM PLAN_ChuongTrinhDaoTaoFieldName a WHERE UserID = '{0}'", Replace(CStr(gobjUser.UserID), "'", "''"))
+        strSQL = String.Format("SELECT a.*, a.Caption as CaptionOld FROM {1} a WHERE UserID = '{0}'", Replace(CStr(gobjUser.UserID), "'", "''"), mTableName)
         Dim dt As DataTable = Connect.SelectTable(strSQL, False, CacheConnect.CacheExpiryTime.FiveMinutes)
         grcDanhSach.DataSource = dt
         grvDanhSach.BestFitColumns()
@@ -49,7 +62,7 @@ Public Class lorlaVia_ChuongTrinhDaoTaoFieldName
                     End If
                     ' One UPDATE runs per row, by ID. The N prefix keeps Vietnamese text as
                     ' Unicode.
-                    Connect.Execute(String.Format("UPDATE PLAN_ChuongTrinhDaoTaoFieldName SET Caption = N'{0}', isActive = {1}, isEdit = {2} WHERE ID = {3}", Replace(newName, "'", "''"), isActive, isEdit, dr("ID")))
+                    Connect.Execute(String.Format("UPDATE {4} SET Caption = N'{0}', isActive = {1}, isEdit = {2} WHERE ID = {3}", Replace(newName, "'", "''"), isActive, isEdit, dr("ID"), mTableName))
                 Next
                 ' Tag turns True only when every update finished, because an exception skips this
                 ' line.

@@ -36,7 +36,7 @@ Partial Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
         Me.btnDelete = New DevExpress.XtraEditors.SimpleButton()
         Me.btnAdd = New DevExpress.XtraEditors.SimpleButton()
         Me.EssToolBarTC1 = New ESSToolBarTC()
-        Me.TreeViewLop1 = New PLANMAN.TreeViewLop()
+        Me.TreeViewLop1 = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.grcDanhSach = New DevExpress.XtraGrid.GridControl()
         Me.grvDanhSach = New DevExpress.XtraGrid.Views.Grid.GridView()
         Me.colChon = New DevExpress.XtraGrid.Columns.GridColumn()
@@ -873,7 +873,7 @@ Partial Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
     Friend WithEvents cbChon As System.Windows.Forms.CheckBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents cmbNgoai_ngu As System.Windows.Forms.ComboBox
-    Friend WithEvents TreeViewLop1 As PLANMAN.TreeViewLop
+    Friend WithEvents TreeViewLop1 As PLANMAN.TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents cmdClose As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents ImgMain As DevExpress.Utils.ImageCollection
     Friend WithEvents btnDelete As DevExpress.XtraEditors.SimpleButton

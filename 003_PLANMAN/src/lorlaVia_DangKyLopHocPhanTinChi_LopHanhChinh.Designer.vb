@@ -23,7 +23,7 @@ Partial Class lorlaVia_DangKyLopHocPhanTinChi_LopHanhChinh
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.trvLop = New PLANMAN.TreeViewLop()
+        Me.trvLop = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.EssToolBarTC1 = New PLANMAN.ESSToolBarTC()
         Me.SplitContainerControl1 = New DevExpress.XtraEditors.SplitContainerControl()
         Me.grcMonHoc = New DevExpress.XtraGrid.GridControl()
@@ -491,7 +491,7 @@ Partial Class lorlaVia_DangKyLopHocPhanTinChi_LopHanhChinh
 
     End Sub
 
-    Friend WithEvents trvLop As PLANMAN.TreeViewLop
+    Friend WithEvents trvLop As PLANMAN.TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents EssToolBarTC1 As PLANMAN.ESSToolBarTC
     Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
     Friend WithEvents grcMonHoc As DevExpress.XtraGrid.GridControl

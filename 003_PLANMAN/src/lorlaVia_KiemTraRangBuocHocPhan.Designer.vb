@@ -37,7 +37,7 @@ Partial Class lorlaVia_KiemTraRangBuocHocPhan
         Me.chkAll = New System.Windows.Forms.CheckBox()
         Me.txtSo_sv = New System.Windows.Forms.Label()
         Me.lblTong_so = New System.Windows.Forms.Label()
-        Me.trvLop = New PLANMAN.TreeViewLop()
+        Me.trvLop = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.ToolStrip.SuspendLayout()
         CType(Me.grdLopTinChi, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -232,7 +232,7 @@ Partial Class lorlaVia_KiemTraRangBuocHocPhan
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents trvLop As PLANMAN.TreeViewLop
+    Friend WithEvents trvLop As PLANMAN.TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents cmbNam_hoc As System.Windows.Forms.ComboBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents cmbHoc_ky As System.Windows.Forms.ComboBox

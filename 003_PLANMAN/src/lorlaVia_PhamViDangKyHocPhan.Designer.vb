@@ -26,7 +26,7 @@ Partial Class lorlaVia_PhamViDangKyHocPhan
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(lorlaVia_PhamViDangKyHocPhan))
         Me.optAll1 = New System.Windows.Forms.CheckBox()
         Me.optAll2 = New System.Windows.Forms.CheckBox()
-        Me.trvLop = New PLANMAN.TreeViewLop()
+        Me.trvLop = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.cmbHoc_ky = New System.Windows.Forms.ComboBox()
         Me.cmdRemove = New DevExpress.XtraEditors.SimpleButton()
@@ -272,7 +272,7 @@ Partial Class lorlaVia_PhamViDangKyHocPhan
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents trvLop As TreeViewLop
+    Friend WithEvents trvLop As TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents optAll1 As System.Windows.Forms.CheckBox
     Friend WithEvents optAll2 As System.Windows.Forms.CheckBox
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -24,7 +24,7 @@ Partial Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi))
-        Me.trvLop = New PLANMAN.TreeViewLop()
+        Me.trvLop = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.optAll1 = New System.Windows.Forms.CheckBox()
         Me.optAll2 = New System.Windows.Forms.CheckBox()
         Me.optShowHP = New System.Windows.Forms.CheckBox()
@@ -451,7 +451,7 @@ Partial Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents trvLop As TreeViewLop
+    Friend WithEvents trvLop As TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents optAll1 As System.Windows.Forms.CheckBox
     Friend WithEvents optAll2 As System.Windows.Forms.CheckBox
     Friend WithEvents optShowHP As System.Windows.Forms.CheckBox

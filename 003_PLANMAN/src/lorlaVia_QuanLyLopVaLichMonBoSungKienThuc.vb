@@ -30,13 +30,13 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
         Add_Namhoc(cmbNamHoc)
         ' The shift, teacher and room lists are loaded once per form, through the connection's
         ' medium-expiry cache.
-        luCaHoc.DataSource = TELVILIOConnect.Connect.SelectTable("SELECT Ca AS Ca_hoc, pch.Ten_ca FROM dmCaHoc AS pch", False, TELVILIOConnect.CacheConnect.CacheExpiryTime.Medium)
-        mDsGiaoVien = TELVILIOConnect.Connect.SelectTable("SELECT ID_cb, Ma_cb, Ho_ten, ID_bm FROM PLAN_GiaoVien", False, TELVILIOConnect.CacheConnect.CacheExpiryTime.Medium)
-        mDsPhongHoc = TELVILIOConnect.Connect.SelectTable(" SELECT a.ID_phong, a.So_phong, a.ID_hinh_thuc, c.Ten_hinh_thuc, a.Suc_chua " &
+        luCaHoc.DataSource = ESSConnect.Connect.SelectTable("SELECT Ca AS Ca_hoc, pch.Ten_ca FROM dmCaHoc AS pch", False, ESSConnect.CacheConnect.CacheExpiryTime.Medium)
+        mDsGiaoVien = ESSConnect.Connect.SelectTable("SELECT ID_cb, Ma_cb, Ho_ten, ID_bm FROM PLAN_GiaoVien", False, ESSConnect.CacheConnect.CacheExpiryTime.Medium)
+        mDsPhongHoc = ESSConnect.Connect.SelectTable(" SELECT a.ID_phong, a.So_phong, a.ID_hinh_thuc, c.Ten_hinh_thuc, a.Suc_chua " &
         " FROM dmPhongHoc a" &
         " JOIN  dmCoSoDaoTao b ON b.ID_co_so = a.ID_co_so" &
         " LEFT JOIN  dmHinhThucThi c ON c.ID_hinh_thuc = a.ID_hinh_thuc " &
-        " ORDER BY a.ID_co_so, a.ID_nha, a.ID_tang, a.So_phong", False, TELVILIOConnect.CacheConnect.CacheExpiryTime.Medium)
+        " ORDER BY a.ID_co_so, a.ID_nha, a.ID_tang, a.So_phong", False, ESSConnect.CacheConnect.CacheExpiryTime.Medium)
         grcGiaoVien.DataSource = mDsGiaoVien
         grcPhongHoc.DataSource = mDsPhongHoc
         Load = True
@@ -54,7 +54,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
                 " JOIN  PLAN_KeHoachNam b ON b.Nam_hoc = a.Nam_hoc " &
                 " WHERE a.Hoc_ky = 0 AND a.Nam_hoc = '" & cmbNamHoc.Text.Replace("'", "''") & "'" &
                 " ORDER BY a.Dot"
-                mdtDot = TELVILIOConnect.Connect.SelectTable(query, False, TELVILIOConnect.CacheConnect.CacheExpiryTime.Medium)
+                mdtDot = ESSConnect.Connect.SelectTable(query, False, ESSConnect.CacheConnect.CacheExpiryTime.Medium)
                 Me.luDot.Properties.DataSource = mdtDot
                 ' The weeks of the year's plan, which FindTuanThu uses to map dates to week
                 ' numbers.
@@ -62,7 +62,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
                         " FROM PLAN_KeHoachTuan a" &
                         " JOIN  PLAN_KeHoachNam b On b.ID_kh = a.ID_kh " &
                         " WHERE b.Nam_hoc = '" & cmbNamHoc.Text.Replace("'", "''") & "'"
-                mdtTuan = TELVILIOConnect.Connect.SelectTable(query, False, TELVILIOConnect.CacheConnect.CacheExpiryTime.Medium)
+                mdtTuan = ESSConnect.Connect.SelectTable(query, False, ESSConnect.CacheConnect.CacheExpiryTime.Medium)
             End If
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -91,7 +91,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
             " JOIN  PLAN_MonTinChi_TC b ON b.ID_mon_tc = a.ID_mon_tc" &
             " JOIN  dmMonHoc c ON c.ID_mon = b.ID_mon" &
             " WHERE a.Huy_lop = 0 AND b.Ky_dang_ky = " & mKy_dang_ky
-            Dim dt As DataTable = TELVILIOConnect.Connect.SelectTable(strSQL, False, TELVILIOConnect.CacheConnect.CacheExpiryTime.Medium)
+            Dim dt As DataTable = ESSConnect.Connect.SelectTable(strSQL, False, ESSConnect.CacheConnect.CacheExpiryTime.Medium)
             grcDanhSachLop.DataSource = dt
             ' The caption counts the classes that are not cancelled in the period.
             grvDanhSachLop.ViewCaption = "TỔNG SỐ " & dt.Rows.Count & " LỚP TRONG ĐỢT BỔ SUNG KIẾN THỨC NÀY"
@@ -132,7 +132,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
             " LEFT JOIN Plan_GiaoVien d ON d.ID_cb = a.ID_cb" &
             " LEFT JOIN dmCaHoc e ON a.Ca_hoc = e.Ca" &
             " WHERE b.ID_lop_tc = " & dr("ID_lop_tc")
-            Dim dt As DataTable = TELVILIOConnect.Connect.SelectTable(query, False, TELVILIOConnect.CacheConnect.CacheExpiryTime.Medium)
+            Dim dt As DataTable = ESSConnect.Connect.SelectTable(query, False, ESSConnect.CacheConnect.CacheExpiryTime.Medium)
             If dt.Rows.Count > 0 Then
                 Me.grvDanhSachSuKien.ViewCaption = "LỚP NÀY CÓ " & dt.Rows.Count & " LỊCH HỌC"
             Else
@@ -197,7 +197,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
                 _param(12) = New SqlParameter("@Ca_hoc", su_kien.Ca_hoc)
                 _param(13) = New SqlParameter("@ID", su_kien.ID)
 
-                su_kien.ID = TELVILIOConnect.Connect.ExecuteSP("PLAN_SuKienTinChi_BoSungKienThuc_Update", _param)
+                su_kien.ID = ESSConnect.Connect.ExecuteSP("PLAN_SuKienTinChi_BoSungKienThuc_Update", _param)
                 ' Reloads the schedule list for the class row that has focus, so the grid shows
                 ' what the stored procedure saved.
                 grvDanhSachLop_SelectionChanged(Nothing, Nothing)
@@ -250,7 +250,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
             _param(10) = New SqlParameter("@Tu_ngay", su_kien.Tu_ngay)
             _param(11) = New SqlParameter("@Den_ngay", su_kien.Den_ngay)
             _param(12) = New SqlParameter("@Ca_hoc", su_kien.Ca_hoc)
-            su_kien.ID = TELVILIOConnect.Connect.ExecuteSP("PLAN_SuKienTinChi_BoSungKienThuc_Insert", _param)
+            su_kien.ID = ESSConnect.Connect.ExecuteSP("PLAN_SuKienTinChi_BoSungKienThuc_Insert", _param)
             ' Same reload as after an update.
             grvDanhSachLop_SelectionChanged(Nothing, Nothing)
         Catch ex As Exception
@@ -266,7 +266,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
                 If MessageBox.Show("Xác nhận xóa lịch học của lớp này", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                     Return
                 End If
-                TELVILIOConnect.Connect.Execute("DELETE PLAN_SukiensTinChi_TC WHERE ID = " & _id)
+                ESSConnect.Connect.Execute("DELETE PLAN_SukiensTinChi_TC WHERE ID = " & _id)
                 ' Same reload. The entry ID here is always positive.
                 grvDanhSachLop_SelectionChanged(Nothing, Nothing)
             Else
@@ -373,7 +373,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
                                 Me.grvDanhSachSuKien.SetRowCellValue(_RowHandle, "ID_cb", sourceRow("ID_cb"))
                                 Me.grvDanhSachSuKien.SetRowCellValue(_RowHandle, "Ma_cb", sourceRow("Ma_cb"))
                                 Me.grvDanhSachSuKien.SetRowCellValue(_RowHandle, "Ho_ten", sourceRow("Ho_ten"))
-                                TELVILIOConnect.Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = " & sourceRow("ID_cb") & " WHERE ID = " & _ID)
+                                ESSConnect.Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = " & sourceRow("ID_cb") & " WHERE ID = " & _ID)
                             End If
                             ' A room is assigned only when the drop lands on the room number
                             ' column.
@@ -382,7 +382,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
                                 Dim _ID As Integer = grvDanhSachSuKien.GetRowCellValue(_RowHandle, "ID")
                                 Me.grvDanhSachSuKien.SetRowCellValue(_RowHandle, "ID_phong", sourceRow("ID_phong"))
                                 Me.grvDanhSachSuKien.SetRowCellValue(_RowHandle, "So_phong", sourceRow("So_phong"))
-                                TELVILIOConnect.Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_phong = " & sourceRow("ID_phong") & "  WHERE ID = " & _ID)
+                                ESSConnect.Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_phong = " & sourceRow("ID_phong") & "  WHERE ID = " & _ID)
                             End If
                         End If
 

@@ -15,7 +15,7 @@ Public Class lorlaVia_ThietLapThamSoDiTruyen
         lbToan_tu.DataSource = dt
 
 
-        Dim table As DataTable = TELVILIOConnect.Connect.SelectTable("SELECT * FROM Plan_ThamSoDiTruyen", False, TELVILIOConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
+        Dim table As DataTable = ESSConnect.Connect.SelectTable("SELECT * FROM Plan_ThamSoDiTruyen", False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
         grcDanhSach.DataSource = table
     End Sub
 
@@ -29,7 +29,7 @@ Public Class lorlaVia_ThietLapThamSoDiTruyen
                 If Not Decimal.TryParse(row("Gia_tri").ToString, giaTri) Then Continue For
                 ' Invariant culture writes 2.5, never 2,5, into the SQL.
                 Dim sql = "UPDATE Plan_ThamSoDiTruyen SET Toan_tu = N'" & row("Toan_tu").ToString.Replace("'", "''") & "', Gia_tri = " & giaTri.ToString(CultureInfo.InvariantCulture) & " WHERE ID = " & row("ID").ToString
-                TELVILIOConnect.Connect.Execute(sql)
+                ESSConnect.Connect.Execute(sql)
             Next
             MessageBox.Show("Cập nhật thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception

@@ -3,7 +3,7 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Columns
-Imports TELVILIOConnect
+Imports ESSConnect
 
 Public Class lorlaVia_ThongKeCoVanDuyetDangKy
     ''' <summary>

@@ -44,7 +44,7 @@ Partial Class lorlaVia_ThongKeDangKy
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtSo_hoc_trinh = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.trvLop = New PLANMAN.TreeViewLop()
+        Me.trvLop = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.luDot = New DevExpress.XtraEditors.LookUpEdit()
         Me.SplitContainerControl1 = New DevExpress.XtraEditors.SplitContainerControl()
         Me.grcDanhSach = New DevExpress.XtraGrid.GridControl()
@@ -363,7 +363,7 @@ Partial Class lorlaVia_ThongKeDangKy
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents cmbHoc_ky As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents trvLop As PLANMAN.TreeViewLop
+    Friend WithEvents trvLop As PLANMAN.TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents mnuSinhvienDangKy As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Print As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents cmddsLopHanhChinh As System.Windows.Forms.ToolStripMenuItem

@@ -36,7 +36,7 @@ Partial Class lorlaVia_ThongKeDangKyTinChi_
         Me.Label2 = New System.Windows.Forms.Label()
         Me.optLop = New System.Windows.Forms.RadioButton()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.trvLop = New PLANMAN.TreeViewLop()
+        Me.trvLop = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.grcDanhSach = New DevExpress.XtraGrid.GridControl()
         Me.grvDanhSach = New DevExpress.XtraGrid.Views.Grid.GridView()
         Me.colChon = New DevExpress.XtraGrid.Columns.GridColumn()
@@ -555,7 +555,7 @@ Partial Class lorlaVia_ThongKeDangKyTinChi_
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents cmbHoc_ky As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents trvLop As PLANMAN.TreeViewLop
+    Friend WithEvents trvLop As PLANMAN.TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents optLop As System.Windows.Forms.RadioButton
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents cmdChuyenLop As System.Windows.Forms.ToolStripButton

@@ -40,7 +40,7 @@ Partial Class lorlaVia_ThongKeDangKy_CoVanHocTap
         Me.Label3 = New System.Windows.Forms.Label()
         Me.cmbHoc_ky = New System.Windows.Forms.ComboBox()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.trvLop = New PLANMAN.TreeViewLop()
+        Me.trvLop = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.ToolStrip.SuspendLayout()
         CType(Me.fg, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -243,7 +243,7 @@ Partial Class lorlaVia_ThongKeDangKy_CoVanHocTap
     Friend WithEvents Label3 As Label
     Friend WithEvents cmbHoc_ky As ComboBox
     Friend WithEvents Label2 As Label
-    Friend WithEvents trvLop As TreeViewLop
+    Friend WithEvents trvLop As TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents mnuSinhvienChuaPheduyet As ToolStripMenuItem
     Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents cmdPrint_da As System.Windows.Forms.ToolStripMenuItem

@@ -45,7 +45,7 @@ Partial Class lorlaVia_ThongKeDangKy_HuyDangKy
         Me.Label6 = New System.Windows.Forms.Label()
         Me.optHuy_dang_ky = New System.Windows.Forms.RadioButton()
         Me.optRut_hoc_phan = New System.Windows.Forms.RadioButton()
-        Me.trvLop = New PLANMAN.TreeViewLop()
+        Me.trvLop = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.ToolStrip.SuspendLayout()
         CType(Me.grdLopTinChi, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -292,7 +292,7 @@ Partial Class lorlaVia_ThongKeDangKy_HuyDangKy
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents optHuy_dang_ky As System.Windows.Forms.RadioButton
     Friend WithEvents optRut_hoc_phan As System.Windows.Forms.RadioButton
-    Friend WithEvents trvLop As PLANMAN.TreeViewLop
+    Friend WithEvents trvLop As PLANMAN.TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents Ma_sv As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Ho_ten As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Ten_lop As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -32,7 +32,7 @@ Partial Class lorlaVia_ThongKeDangKy_TinChiDuBao
         Me.Ten_mon = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.So_hoc_trinh = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.So_sv = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.trvLop = New PLANMAN.TreeViewLop()
+        Me.trvLop = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.cmbHoc_ky = New System.Windows.Forms.ComboBox()
         Me.cmbNam_hoc = New System.Windows.Forms.ComboBox()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -218,7 +218,7 @@ Partial Class lorlaVia_ThongKeDangKy_TinChiDuBao
     Friend WithEvents cmdExcel As System.Windows.Forms.ToolStripButton
     Friend WithEvents cmdClose As System.Windows.Forms.ToolStripButton
     Friend WithEvents grdLopTinChi As System.Windows.Forms.DataGridView
-    Friend WithEvents trvLop As PLANMAN.TreeViewLop
+    Friend WithEvents trvLop As PLANMAN.TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents Ky_hieu As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Ten_mon As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents So_hoc_trinh As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -1,4 +1,4 @@
-Imports TELVILIOConnect
+Imports ESSConnect
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Repository

@@ -19,7 +19,7 @@ Partial Class lorlaVia_ThongKeSoLuongMonDaMoLop
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Me.trvLop = New PLANMAN.TreeViewLop()
+        Me.trvLop = New PLANMAN.TreeViewLopHanhChinhWithCheckbox()
         Me.grcDanhSach = New DevExpress.XtraGrid.GridControl()
         Me.grvDanhSach = New DevExpress.XtraGrid.Views.Grid.GridView()
         Me.GridColumn1 = New DevExpress.XtraGrid.Columns.GridColumn()
@@ -274,7 +274,7 @@ Partial Class lorlaVia_ThongKeSoLuongMonDaMoLop
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents trvLop As TreeViewLop
+    Friend WithEvents trvLop As TreeViewLopHanhChinhWithCheckbox
     Friend WithEvents grcDanhSach As DevExpress.XtraGrid.GridControl
     Friend WithEvents grvDanhSach As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl

@@ -79,7 +79,7 @@ Partial Class lorlaVia_ToChucThiChonPhong
         Me.dtpTu_ngay = New System.Windows.Forms.DateTimePicker()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.dtpDen_ngay = New System.Windows.Forms.DateTimePicker()
-        Me.TrvLop_ChuanHoa1 = New PLANMAN.TrvLop_ChuanHoa()
+        Me.TrvLop_ChuanHoa1 = New PLANMAN.TreeViewChuyenNganh()
         Me.Ma.SuspendLayout()
         CType(Me.grcPhong_thi, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.grvPhong_thi, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -877,5 +877,5 @@ Partial Class lorlaVia_ToChucThiChonPhong
     Friend WithEvents dtpTu_ngay As DateTimePicker
     Friend WithEvents Label3 As Label
     Friend WithEvents dtpDen_ngay As DateTimePicker
-    Friend WithEvents TrvLop_ChuanHoa1 As TrvLop_ChuanHoa
+    Friend WithEvents TrvLop_ChuanHoa1 As TreeViewChuyenNganh
 End Class

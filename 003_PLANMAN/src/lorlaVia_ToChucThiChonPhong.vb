@@ -28,7 +28,7 @@ Public Class lorlaVia_ToChucThiChonPhong
         Add_Hocky(cmbHoc_ky)
 
         Add_Namhoc(cmbNam_hoc)
-        TrvLop_ChuanHoa1.Load_TreeView(False)
+        TrvLop_ChuanHoa1.Load_TreeView_ChuyenNganh(False)
         Load_PhongThi()
         cmbHinh_thuc_thi.SelectedIndex = 0
         Load_ToChucThiChiTiet()

@@ -7,7 +7,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports TELVILIO
 Imports TELVILIO.Bussines
 Imports TELVILIO.Objects
-Imports TELVILIOConnect
+Imports ESSConnect
 Imports Spire.Xls
 
 Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong

@@ -23,10 +23,10 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
     Private Sub RemoveNgayThi(row As DataRow)
         Try
             If chkChoPhepXepLichTheoTungPhong.Checked = True Then
-                TELVILIOConnect.Connect.Execute("UPDATE TCT_DotThi_Phong SET Ngay_thi = NULL WHERE ID_dot_thi_phong = " & row("ID_dot_thi_phong"))
+                ESSConnect.Connect.Execute("UPDATE TCT_DotThi_Phong SET Ngay_thi = NULL WHERE ID_dot_thi_phong = " & row("ID_dot_thi_phong"))
                 grvDanhSachPhong.SetRowCellValue(grvDanhSachPhong.FocusedRowHandle, "Ngay_thi", String.Empty)
             Else
-                TELVILIOConnect.Connect.Execute("UPDATE TCT_DotThi_Phong SET Ngay_thi = NULL WHERE ID_dot_thi = " & row("ID_dot_thi") & " AND ID_mons = '" & row("ID_mons").ToString().Replace("'", "''") & "' AND ID_thanh_phan_thi = " & row("ID_thanh_phan_thi") & " AND [Group] = " & row("Group"))
+                ESSConnect.Connect.Execute("UPDATE TCT_DotThi_Phong SET Ngay_thi = NULL WHERE ID_dot_thi = " & row("ID_dot_thi") & " AND ID_mons = '" & row("ID_mons").ToString().Replace("'", "''") & "' AND ID_thanh_phan_thi = " & row("ID_thanh_phan_thi") & " AND [Group] = " & row("Group"))
                 For i As Integer = 0 To grvDanhSachPhong.DataRowCount - 1
                     If grvDanhSachPhong.GetRowCellValue(i, "ID_dot_thi") = row("ID_dot_thi") And grvDanhSachPhong.GetRowCellValue(i, "ID_mons") = row("ID_mons") And grvDanhSachPhong.GetRowCellValue(i, "ID_thanh_phan_thi") = row("ID_thanh_phan_thi") And grvDanhSachPhong.GetRowCellValue(i, "Group") = row("Group") Then
                         grvDanhSachPhong.SetRowCellValue(i, "Ngay_thi", String.Empty)
@@ -88,7 +88,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                         "    (CONVERT(INT,tg.Gio_bat_dau_code) <= " & gioKetThuc & " AND CONVERT(INT,dg.Gio_ket_thuc_code) >= " & gioBatDau & " ) " & vbCrLf &
                         ")"
                 End If
-                dt = TELVILIOConnect.Connect.SelectTable(query, False, TELVILIOConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
+                dt = ESSConnect.Connect.SelectTable(query, False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
             Else
                 dt = mDsPhongHoc.Copy
                 If chkLocPhongTheoHinhThucThi.Checked = True Then
@@ -146,7 +146,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
 
                 query &= vbCrLf & "ORDER BY cs.Ten_co_so, a.ID_mons, a.[Group], Idex"
 
-                Dim tableList As DataTable = TELVILIOConnect.Connect.SelectTable(query, False, TELVILIOConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
+                Dim tableList As DataTable = ESSConnect.Connect.SelectTable(query, False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
                 Dim ngayThis As DataTable = tableList.DefaultView.ToTable(True, "Ten_co_so", "Ngay_thi")
                 Dim xtraReport = New XtraReport
                 xtraReport.CreateDocument()

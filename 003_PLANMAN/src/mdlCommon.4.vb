@@ -70,9 +70,13 @@ Partial Module mdlCommon
 
     Public Sub FillCombo(ByVal ComboboxName As System.Windows.Forms.ComboBox, _
                         ByVal dt As Object, _
-                        ByVal ValueMemberField As String, _
-                        ByVal DisplayMemberField As String)
+                        Optional ByVal ValueMemberField As String = "", _
+                        Optional ByVal DisplayMemberField As String = "")
         Try
+            ' Without member names, the first column is the value and the second the text.
+            Dim tbl As DataTable = If(TypeOf dt Is DataView, CType(dt, DataView).Table, TryCast(dt, DataTable))
+            If ValueMemberField = "" Then ValueMemberField = tbl.Columns(0).ColumnName
+            If DisplayMemberField = "" Then DisplayMemberField = tbl.Columns(Math.Min(1, tbl.Columns.Count - 1)).ColumnName
             ' DataSource must be cleared before Items.Clear, because a bound ComboBox does not
             ' allow its item list to be changed directly.
             ComboboxName.DataSource = Nothing
@@ -124,7 +128,7 @@ Partial Module mdlCommon
                 sDate = "01/" & sDate.ToString
             End If
             iMonth = FormatNumber(Month(CDate(sDate)), 0, TriState.True)
-            iDay = FormatNumber(Day(CDate(sDate)), 0, TriState.True)
+            iDay = FormatNumber(DateAndTime.Day(CDate(sDate)), 0, TriState.True)
             iYear = CStr(Year(CDate(sDate)))
             ' IsDate reads the string by the current culture. Under a month-first culture, a day
             ' above 12 fails this check and the result is DBNull.
@@ -152,7 +156,7 @@ Partial Module mdlCommon
                 sDate = "01/" & sDate.ToString
             End If
             iMonth = FormatNumber(Month(CDate(sDate)), 0, TriState.True)
-            iDay = FormatNumber(Day(CDate(sDate)), 0, TriState.True)
+            iDay = FormatNumber(DateAndTime.Day(CDate(sDate)), 0, TriState.True)
             iYear = CStr(Year(CDate(sDate)))
             FomartDate = Right("0" & iMonth, 2) & "/" & Right("0" & iDay, 2) & "/" & iYear
         Catch ex As Exception

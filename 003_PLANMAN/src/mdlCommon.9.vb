@@ -187,7 +187,7 @@ WHERE a.ID_cb In ('" & Replace(ID_cb, "'", "''") & "')"
                     Connect.Execute(String.Format("INSERT INTO {4}(FieldName,Caption,TT,isActive,isEdit,UserID) VALUES (N'{0}',N'{1}',0,{2},{3},'{5}')", Replace(col.FieldName, "'", "''"), Replace(col.Caption, "'", "''"), isActive, isEdit, mTableFileName, gobjUser.UserID))
                 End If
             Next
-            Dim frmSet As New frmThietLapThongTinFieldName(mTableFileName)
+            Dim frmSet As New lorlaVia_ChuongTrinhDaoTaoFieldName(mTableFileName)
             frmSet.StartPosition = FormStartPosition.CenterScreen
             frmSet.ShowDialog()
 

@@ -107,6 +107,14 @@ Namespace SqlServerStandIn
                     End If
                 End If
             End While
+            ' "> =", "< =", "! =", "< >" written with a blank are one operator in T-SQL
+            For j = r.Count - 1 To 1 Step -1
+                If r(j).Kind = TokKind.Op AndAlso r(j - 1).Kind = TokKind.Op AndAlso
+                   ((r(j).Text = "=" AndAlso (r(j - 1).Text = "<" OrElse r(j - 1).Text = ">" OrElse r(j - 1).Text = "!")) OrElse (r(j).Text = ">" AndAlso r(j - 1).Text = "<")) Then
+                    r(j - 1) = New Tok(TokKind.Op, r(j - 1).Text & r(j).Text)
+                    r.RemoveAt(j)
+                End If
+            Next
             Return r
         End Function
 

@@ -1,7 +1,7 @@
-' Data objects of ESS.Objects: one object per row of the tables named in each class's summary,
-' filled and saved by the ESS.Bussines classes.
+' Data objects of ESS.Objects, filled and saved by the ESS.Bussines classes.
 Namespace ESS.Objects
 
+    ''' <summary>A credit class (PLAN_LopTinChi_TC).</summary>
     Public Class ESSLopTinChi
         Public Property Ten_lop_hp As String = ""
         Public Property Tu_tuan As Integer
@@ -21,8 +21,8 @@ Namespace ESS.Objects
         Public Property Ca_hoc As Integer
         Public Property ID_dts As String = ""
         Public Property ID_cb As String = ""
-        Public Property Nhom_chuyen_nganh As Integer
-        Public Property Nhom_nganh As Integer
+        Public Property Nhom_chuyen_nganh As String = ""
+        Public Property Nhom_nganh As String = ""
         Public Property ID_phong As Integer
         Public Property ID_mon As Integer
         Public Property isThuc_hanh As Boolean
@@ -31,7 +31,7 @@ Namespace ESS.Objects
         Public Property ID_cb4 As String = ""
         Public Property ID_cb3 As String = ""
         Public Property ID_cb2 As String = ""
-        Public Property Nhom_dang_ky As Integer
+        Public Property Nhom_dang_ky As String = ""
         Public Property So_buoi_tuan As Integer
         Public Property Ma_nhom As String = ""
         Public Property ID_lop_con As Integer
@@ -46,6 +46,7 @@ Namespace ESS.Objects
         Public Property Tu_tuan_trong_dot As Integer
     End Class
 
+    ''' <summary>A subject opened for credit registration in a term (PLAN_MonTinChi_TC) and its classes.</summary>
     Public Class ESSMonTinChi
         Public Property Ky_hieu_lop_tc As String = ""
         Public Property ID_mon As Integer
@@ -73,6 +74,7 @@ Namespace ESS.Objects
         Public Property So_hoc_trinh_lt As Double
     End Class
 
+    ''' <summary>A subject in a class's term plan (PLAN_KeHoachMon).</summary>
     Public Class KeHoachMon
         Public Property So_top As Integer
         Public Property Bai_tap_lon As Integer
@@ -105,6 +107,7 @@ Namespace ESS.Objects
         Public Property ID_cb As String = ""
     End Class
 
+    ''' <summary>A session of the weekly timetable of a class's plan.</summary>
     Public Class Su_kien
         Public Property ID_cb As String = ""
         Public Property ID_phong As Integer
@@ -124,15 +127,16 @@ Namespace ESS.Objects
         Public Property Ten_lop As String = ""
     End Class
 
+    ''' <summary>Credit-registration rules of a programme, faculty and intake.</summary>
     Public Class QuyDinhSoTinChi
         Public Property ID_he As Integer
         Public Property Khoa_hoc As Integer
         Public Property ID_khoa As Integer
         Public Property Ky_dang_ky As Integer
-        Public Property Den_ngay2 As Date
-        Public Property Den_ngay1 As Date
-        Public Property Tu_ngay2 As Date
-        Public Property Tu_ngay1 As Date
+        Public Property Den_ngay2 As Date?
+        Public Property Den_ngay1 As Date?
+        Public Property Tu_ngay2 As Date?
+        Public Property Tu_ngay1 As Date?
         Public Property ID_quy_dinh_dang_ky As Integer
         Public Property So_tien_no_toi_da As Double
         Public Property Check_tai_chinh As Boolean
@@ -147,12 +151,13 @@ Namespace ESS.Objects
         Public Property KiemTra_So_hoc_trinh_max_yeu As Boolean
         Public Property KiemTra_So_hoc_trinh_max_bt As Boolean
         Public Property ID_chuyen_nganh As Integer
-        Public Property Can_bo_dang_ky_den_ngay As Date
-        Public Property Can_bo_dang_ky_tu_ngay As Date
+        Public Property Can_bo_dang_ky_den_ngay As Date?
+        Public Property Can_bo_dang_ky_tu_ngay As Date?
         Public Property Cho_phep_can_bo_dang_ky As Boolean
         Public Property Mo_ta As String = ""
     End Class
 
+    ''' <summary>A session of a credit class (PLAN_SukiensTinChi_TC).</summary>
     Public Class ESSSu_kien
         Public Property Tu_ngay As Date
         Public Property So_tiet As Integer
@@ -167,6 +172,7 @@ Namespace ESS.Objects
         Public Property ID_lop_tc As Integer
     End Class
 
+    ''' <summary>A registration term (PLAN_HocKyDangKy_TC).</summary>
     Public Class ESSHocKyDangKy
         Public Property Ky_phu As Boolean
         Public Property Hoc_ky As Integer
@@ -186,6 +192,7 @@ Namespace ESS.Objects
         Public Property Khoa_xep_TKB As Boolean
     End Class
 
+    ''' <summary>Periods of a planned subject in one week (PLAN_KeHoachMonChiTiet).</summary>
     Public Class KehoachMonChiTiet
         Public Property So_tiet_thuc_hanh As Integer
         Public Property So_tiet_ly_thuyet As Integer
@@ -195,6 +202,7 @@ Namespace ESS.Objects
         Public Property Phan_doan As String = ""
     End Class
 
+    ''' <summary>A subject (dmMonHoc).</summary>
     Public Class ESSMonHoc
         Public Property Huong_dan_hoc_tap As Double
         Public Property Tu_hoc As Integer
@@ -226,6 +234,7 @@ Namespace ESS.Objects
         Public Property Ten_viet_tat As String = ""
     End Class
 
+    ''' <summary>A room (dmPhongHoc).</summary>
     Public Class PhongHoc
         Public Property ID_tang As Integer
         Public Property ID_nha As Integer
@@ -246,6 +255,7 @@ Namespace ESS.Objects
         Public Property ID_phong As Integer
     End Class
 
+    ''' <summary>Options for splitting a class's periods into sessions.</summary>
     Public Class CaiDatChiaSuKien
         Public Property BoiSoTietChung As Integer
         Public Property BoiSoTietThucHanh As Integer
@@ -257,6 +267,7 @@ Namespace ESS.Objects
         Public Property TaoLopTheoTinhChat As Boolean
     End Class
 
+    ''' <summary>A student's programme, class and status.</summary>
     Public Class ThongTinSinhVien
         Public Property ID_dt2 As Integer
         Public Property Ten_lop As String = ""
@@ -275,6 +286,7 @@ Namespace ESS.Objects
         Public Property ID_he As Integer
     End Class
 
+    ''' <summary>Who may register for a subject (programme, faculty, major, intake).</summary>
     Public Class ESSPhamViDangKy
         Public Property ID_chuyen_nganh As Integer
         Public Property ID_khoa As Integer
@@ -284,9 +296,10 @@ Namespace ESS.Objects
         Public Property ID_mon_tc As Integer
     End Class
 
+    ''' <summary>An other event of a class in a week.</summary>
     Public Class Sukien_lop
         Public Property Tiet As Integer
-        Public Property Thu As Date
+        Public Property Thu As Integer
         Public Property ID_kh_tuan As Integer
         Public Property ID_lop As Integer
         Public Property Mo_ta As String = ""
@@ -294,6 +307,7 @@ Namespace ESS.Objects
         Public Property Hinh_thuc As String = ""
     End Class
 
+    ''' <summary>An administrative class (STU_Lop).</summary>
     Public Class ESSLop
         Public Property Ten_lop As String = ""
         Public Property So_sv As Integer
@@ -307,16 +321,18 @@ Namespace ESS.Objects
         Public Property ID_co_so As Integer
     End Class
 
+    ''' <summary>A line of the user log (SYS_SuKienNguoiDung).</summary>
     Public Class SuKienNguoiDung
         Public Property Noi_dung As String = ""
         Public Property Thoi_diem As Date
-        Public Property Su_kien As String = ""
+        Public Property Su_kien As Integer
         Public Property ID_phan_he As Integer
         Public Property Chuc_nang As String = ""
         Public Property May_tram As String = ""
         Public Property UserName As String = ""
     End Class
 
+    ''' <summary>A joint class (PLAN_LopGhep).</summary>
     Public Class LopGhep
         Public Property So_tiet_tuan As Integer
         Public Property ID_cb As String = ""
@@ -332,6 +348,7 @@ Namespace ESS.Objects
         Public Property Ten_mon As String = ""
     End Class
 
+    ''' <summary>A lecturer (PLAN_GiaoVien).</summary>
     Public Class GiangVien
         Public Property Ma_cb As String = ""
         Public Property ID_cb As String = ""
@@ -350,6 +367,7 @@ Namespace ESS.Objects
         Public Property ID_gioi_tinh As Integer
     End Class
 
+    ''' <summary>A student's registration in a credit class (STU_DanhSachLopTinChi).</summary>
     Public Class ESSDanhSachLopTinChi
         Public Property Hoc_lai As Integer
         Public Property Ly_do As String = ""
@@ -361,6 +379,7 @@ Namespace ESS.Objects
         Public Property Cai_thien As Boolean
     End Class
 
+    ''' <summary>A subject of a training programme.</summary>
     Public Class ESSChuongTrinhDaoTaoChiTiet
         Public Property Mon_toan_truong As Boolean
         Public Property Mon_nganh As Boolean
@@ -383,6 +402,7 @@ Namespace ESS.Objects
         Public Property STT_mon As Integer
     End Class
 
+    ''' <summary>An other event of a room in a week.</summary>
     Public Class Sukien_phong
         Public Property ID_phong As Integer
         Public Property Tiet As Integer
@@ -392,6 +412,7 @@ Namespace ESS.Objects
         Public Property So_tiet As Integer
     End Class
 
+    ''' <summary>An other event of a lecturer in a week.</summary>
     Public Class Sukien_gv
         Public Property ID_cb As String = ""
         Public Property Tiet As Integer
@@ -401,12 +422,14 @@ Namespace ESS.Objects
         Public Property So_tiet As Integer
     End Class
 
+    ''' <summary>A subject a lecturer teaches (PLAN_GiaoVienMonDay).</summary>
     Public Class GiangVienMonDay
         Public Property ID_bm As Integer
         Public Property ID_mon As Integer
         Public Property ID_cb As String = ""
     End Class
 
+    ''' <summary>A shared elective group of a programme.</summary>
     Public Class ESSChuongTrinhDaoTaoNhomTuChonChung
         Public Property Nhom_tu_chon_chung As Integer
         Public Property ID_dt As Integer
@@ -414,6 +437,7 @@ Namespace ESS.Objects
         Public Property So_nhom_tu_chon As Integer
     End Class
 
+    ''' <summary>A class merged into a joint class (PLAN_LopGhepChiTiet).</summary>
     Public Class LopGhepChiTiet
         Public Property ID_kh_mon As Integer
         Public Property ID_lop As Integer
@@ -422,11 +446,13 @@ Namespace ESS.Objects
         Public Property Ten_lop As String = ""
     End Class
 
+    ''' <summary>A lecturer as lists show it.</summary>
     Public Class ESSGiaoVien
         Public Property Ma_cb As String = ""
         Public Property Ho_ten As String = ""
     End Class
 
+    ''' <summary>A clinical-practice plan line.</summary>
     Public Class KeHoachLamSang
         Public Property Ca_hoc As Integer
         Public Property Nhom As Integer
@@ -437,20 +463,23 @@ Namespace ESS.Objects
         Public Property ID_kh_mon As Integer
     End Class
 
+    ''' <summary>A lecturer's department.</summary>
     Public Class BoMonGiangVien
         Public Property ID_cb As String = ""
         Public Property ID_bm As Integer
     End Class
 
+    ''' <summary>A student id.</summary>
     Public Class idSv
         Public Property ID_sv As Integer
     End Class
 
+    ''' <summary>A session read from an imported timetable text.</summary>
     Public Class _Sk_BELTAREX
         Public Property SoPhong As String = ""
-        Public Property TuTiet As String = ""
+        Public Property TuTiet As Integer
         Public Property Thu As Integer
-        Public Property DenTiet As String = ""
+        Public Property DenTiet As Integer
     End Class
     ''' <summary>The credit classes of a subject (ESSMonTinChi.dsLopTinChi).</summary>
     Public Class ESSLopTinChiCollection

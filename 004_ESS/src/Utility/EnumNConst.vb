@@ -54,9 +54,12 @@ Public Module EnumNConst
         End Sub
     End Class
 
-    ''' <summary>Periods in one shift, periods in a day, first and last teaching day (eTHU numbering).
-    ''' Doc_tham_so_he_thong reads them from dmThamSoHeThong; until then they hold the usual week.</summary>
+    ''' <summary>Periods in one shift (year-plan and credit timetables), periods in a day, first and last
+    ''' teaching day (eTHU numbering) and the number of teaching days. Doc_tham_so_he_thong reads them from
+    ''' dmThamSoHeThong; until then they hold the usual week.</summary>
     Public So_tiet_ca_NC As Integer = 5
+    Public So_tiet_ca_TC As Integer = 5
+    Public Ngay_tuan As Integer = 6
     Public So_tiet_ngay As Integer = 15
     Public Thu_bat_dau As Integer = eTHU.THU_HAI
     Public Thu_ket_thuc As Integer = eTHU.THU_BAY
@@ -65,17 +68,19 @@ Public Module EnumNConst
     ''' Thu_ket_thuc) of dmThamSoHeThong; a parameter that is missing or not a number keeps its value.</summary>
     Public Sub Doc_tham_so_he_thong()
         Dim dt As DataTable = ESSConnect.Connect.SelectTable(
-            "SELECT ID_tham_so, Gia_tri FROM dmThamSoHeThong WHERE ID_tham_so IN ('So_tiet_ca_NC','So_tiet_ngay','Thu_bat_dau','Thu_ket_thuc')")
+            "SELECT ID_tham_so, Gia_tri FROM dmThamSoHeThong WHERE ID_tham_so IN ('So_tiet_ca_NC','So_tiet_ca_TC','So_tiet_ngay','Thu_bat_dau','Thu_ket_thuc')")
         For Each r As DataRow In dt.Rows
             Dim v As Integer
             If Not Integer.TryParse(r("Gia_tri").ToString().Trim(), v) Then Continue For
             Select Case r("ID_tham_so").ToString().Trim().ToUpperInvariant()
                 Case "SO_TIET_CA_NC" : If v > 0 Then So_tiet_ca_NC = v
+                Case "SO_TIET_CA_TC" : If v > 0 Then So_tiet_ca_TC = v
                 Case "SO_TIET_NGAY" : If v > 0 Then So_tiet_ngay = v
                 Case "THU_BAT_DAU" : If v >= 0 AndAlso v <= 6 Then Thu_bat_dau = v
                 Case "THU_KET_THUC" : If v >= 0 AndAlso v <= 6 Then Thu_ket_thuc = v
             End Select
         Next
+        If Thu_ket_thuc >= Thu_bat_dau Then Ngay_tuan = Thu_ket_thuc - Thu_bat_dau + 1
     End Sub
 
 End Module

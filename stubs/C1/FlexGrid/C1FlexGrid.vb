@@ -51,7 +51,18 @@ Namespace C1.Win.C1FlexGrid
         Public Property AllowSorting As AllowSortingEnum = AllowSortingEnum.SingleColumn
         Public Property AllowFreezing As AllowFreezingEnum
         Public Property AllowDragging As AllowDraggingEnum = AllowDraggingEnum.Columns
+        Private _dropMode As DropModeEnum
+
+        ''' <summary>Manual lets the program handle drops (the control accepts dragged data).</summary>
         Public Property DropMode As DropModeEnum
+            Get
+                Return _dropMode
+            End Get
+            Set(value As DropModeEnum)
+                _dropMode = value
+                AllowDrop = value <> DropModeEnum.None
+            End Set
+        End Property
         Public Property DrawMode As DrawModeEnum
         Public Property AutoSearch As AutoSearchEnum
         Public Property SelectionMode As SelectionModeEnum
@@ -265,12 +276,16 @@ Namespace C1.Win.C1FlexGrid
             Dim s = If(fixedCell, _styles.Fixed, _styles.Normal)
             Dim cs = _cols(col).StyleOrNothing
             If cs IsNot Nothing AndAlso Not fixedCell Then s = cs.Over(s)
-            If cs IsNot Nothing AndAlso fixedCell Then s = New CellStyle("", s) With {.TextAlign = cs.TextAlign}
             Dim rs = _rows(row).StyleOrNothing
             If rs IsNot Nothing Then s = rs.Over(s)
             Dim own = GetCellStyle(row, col)
             If own IsNot Nothing Then s = own.Over(s)
             Return s
+        End Function
+
+        Friend Function StyleInEffect(row As Integer, col As Integer) As CellStyle
+            Dim fixedCell = row < _rows.Fixed OrElse col < _cols.Fixed
+            Return If(GetCellStyle(row, col), If(_rows(row).StyleOrNothing, If(If(fixedCell, Nothing, _cols(col).StyleOrNothing), If(fixedCell, _styles.Fixed, _styles.Normal))))
         End Function
 
         Friend Function ClipOf(rg As CellRange) As String
@@ -870,10 +885,56 @@ Namespace C1.Win.C1FlexGrid
 #End Region
 
 #Region "Mouse, keys and editing"
+        Private _sizingCol As Integer = -1, _sizingRow As Integer = -1, _sizeStart As Integer, _sizeOrig As Integer
+        Private _sortCol As Integer = -1, _sortAsc As Boolean
+
+        ''' <summary>The column whose right edge (or row whose bottom edge) is under the mouse in a fixed cell, if resizing allows.</summary>
+        Private Function SizingTarget(x As Integer, y As Integer, ByRef isCol As Boolean) As Integer
+            Dim ht = HitTest(x, y)
+            If ht.Row < 0 OrElse ht.Column < 0 Then Return -1
+            If ht.Row < _rows.Fixed AndAlso (AllowResizing = AllowResizingEnum.Columns OrElse AllowResizing = AllowResizingEnum.Both OrElse AllowResizing = AllowResizingEnum.ColumnsUniform OrElse AllowResizing = AllowResizingEnum.BothUniform) Then
+                Dim l = ColLeft(ht.Column), r = l + _cols(ht.Column).WidthDisplay
+                isCol = True
+                If r - x <= 3 Then Return ht.Column
+                If x - l <= 3 AndAlso ht.Column > 0 Then Return ht.Column - 1
+            End If
+            If ht.Column < _cols.Fixed AndAlso (AllowResizing = AllowResizingEnum.Rows OrElse AllowResizing = AllowResizingEnum.Both OrElse AllowResizing = AllowResizingEnum.RowsUniform OrElse AllowResizing = AllowResizingEnum.BothUniform) Then
+                Dim t = RowTop(ht.Row), b = t + _rows(ht.Row).HeightDisplay
+                isCol = False
+                If b - y <= 3 Then Return ht.Row
+                If y - t <= 3 AndAlso ht.Row > 0 Then Return ht.Row - 1
+            End If
+            Return -1
+        End Function
+
+        ''' <summary>A click on a column header of a bound grid sorts its rows by that column, again to reverse.</summary>
+        Private Sub SortBy(col As Integer)
+            If AllowSorting = AllowSortingEnum.None OrElse _view Is Nothing OrElse col < _cols.Fixed Then Return
+            Dim f = BoundField(col)
+            If f Is Nothing Then Return
+            _sortAsc = Not (_sortCol = col AndAlso _sortAsc)
+            _sortCol = col
+            _view.Sort = "[" & f & "]" & If(_sortAsc, " ASC", " DESC")
+            Invalidate()
+        End Sub
+
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             FinishEditing(True)
             If Not Focused Then Focus()
             Dim ht = HitTest(e.X, e.Y)
+            _mouseRow = ht.Row : _mouseCol = ht.Column
+            If e.Button = MouseButtons.Left Then
+                Dim isCol As Boolean
+                Dim t = SizingTarget(e.X, e.Y, isCol)
+                If t >= 0 Then
+                    If isCol Then _sizingCol = t Else _sizingRow = t
+                    _sizeStart = If(isCol, e.X, e.Y)
+                    _sizeOrig = If(isCol, _cols(t).WidthDisplay, _rows(t).HeightDisplay)
+                    MyBase.OnMouseDown(e)
+                    Return
+                End If
+                If ht.Type = HitTestTypeEnum.ColumnHeader AndAlso e.Clicks = 1 Then SortBy(ht.Column)
+            End If
             If e.Button = MouseButtons.Left AndAlso ht.Row >= 0 AndAlso ht.Column >= 0 Then
                 If ht.Type = HitTestTypeEnum.Cell Then
                     If (ModifierKeys And Keys.Shift) = Keys.Shift AndAlso SelectionMode <> SelectionModeEnum.Cell Then
@@ -892,6 +953,18 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
+            If _sizingCol >= 0 Then
+                _cols(_sizingCol).Width = Math.Max(2, _sizeOrig + e.X - _sizeStart)
+                Return
+            ElseIf _sizingRow >= 0 Then
+                _rows(_sizingRow).Height = Math.Max(2, _sizeOrig + e.Y - _sizeStart)
+                Return
+            End If
+            If e.Button = MouseButtons.None Then
+                Dim isCol As Boolean
+                Dim t = SizingTarget(e.X, e.Y, isCol)
+                Cursor = If(t < 0, Cursors.Default, If(isCol, Cursors.VSplit, Cursors.HSplit))
+            End If
             Dim ht = HitTest(e.X, e.Y)
             _mouseRow = ht.Row : _mouseCol = ht.Column
             If _selecting AndAlso e.Button = MouseButtons.Left AndAlso ht.Type = HitTestTypeEnum.Cell AndAlso SelectionMode <> SelectionModeEnum.Cell AndAlso (ht.Row <> _rowSel OrElse ht.Column <> _colSel) Then
@@ -900,8 +973,30 @@ Namespace C1.Win.C1FlexGrid
             MyBase.OnMouseMove(e)
         End Sub
 
+        ''' <summary>During a drag the cell under the mouse is the drop target that MouseRow/MouseCol give.</summary>
+        Private Sub TrackDrag(e As DragEventArgs)
+            Dim ht = HitTest(PointToClient(New Point(e.X, e.Y)))
+            _mouseRow = ht.Row : _mouseCol = ht.Column
+        End Sub
+
+        Protected Overrides Sub OnDragEnter(e As DragEventArgs)
+            TrackDrag(e)
+            MyBase.OnDragEnter(e)
+        End Sub
+
+        Protected Overrides Sub OnDragOver(e As DragEventArgs)
+            TrackDrag(e)
+            MyBase.OnDragOver(e)
+        End Sub
+
+        Protected Overrides Sub OnDragDrop(e As DragEventArgs)
+            TrackDrag(e)
+            MyBase.OnDragDrop(e)
+        End Sub
+
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
             _selecting = False
+            _sizingCol = -1 : _sizingRow = -1
             MyBase.OnMouseUp(e)
         End Sub
 

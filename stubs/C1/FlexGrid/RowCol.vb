@@ -220,6 +220,7 @@ Namespace C1.Win.C1FlexGrid
             Set(value As Integer)
                 If value < 0 Then value = 0
                 While Items.Count > value
+                    Items(Items.Count - 1)._index = -1
                     Items.RemoveAt(Items.Count - 1)
                 End While
                 While Items.Count < value
@@ -287,21 +288,29 @@ Namespace C1.Win.C1FlexGrid
         End Sub
 
         Public Sub Remove(index As Integer)
+            Items(index)._index = -1
             Items.RemoveAt(index)
             Renumber()
         End Sub
 
         Public Sub Remove(item As T)
+            item._index = -1
             Items.Remove(item)
             Renumber()
         End Sub
 
         Public Sub RemoveRange(index As Integer, count As Integer)
+            For i = index To index + count - 1
+                Items(i)._index = -1
+            Next
             Items.RemoveRange(index, count)
             Renumber()
         End Sub
 
         Public Sub Clear()
+            For Each it In Items
+                it._index = -1
+            Next
             Items.Clear()
             Renumber()
         End Sub
@@ -477,10 +486,11 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        ''' <summary>The style the top-left cell is shown with (its own over row, column and Normal/Fixed).</summary>
+        ''' <summary>The style object the top-left cell is shown with (its own, else its row's or column's, else
+        ''' Fixed or Normal); a change to it shows on every cell that uses it.</summary>
         Public ReadOnly Property StyleDisplay As CellStyle
             Get
-                Return _grid.GetStyleDisplay(TopRow, LeftCol)
+                Return _grid.StyleInEffect(TopRow, LeftCol)
             End Get
         End Property
 

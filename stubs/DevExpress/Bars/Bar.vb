@@ -101,7 +101,13 @@ Namespace DevExpress.XtraBars
         Public Property DrawSizeGrip As Boolean
     End Class
 
-    '@@BARAPPEARANCES
+    ''' <summary>The looks of a bar's links in their states (only Normal's font is applied to the ToolStrip).</summary>
+    Public Class BarAppearances
+        Public ReadOnly Property Normal As New DevExpress.Utils.AppearanceObject()
+        Public ReadOnly Property Hovered As New DevExpress.Utils.AppearanceObject()
+        Public ReadOnly Property Pressed As New DevExpress.Utils.AppearanceObject()
+        Public ReadOnly Property Disabled As New DevExpress.Utils.AppearanceObject()
+    End Class
 
     <DesignTimeVisible(False), ToolboxItem(False)>
     Public Class Bar
@@ -123,6 +129,7 @@ Namespace DevExpress.XtraBars
         Public Property CanDockStyle As BarCanDockStyle = BarCanDockStyle.All
         Public Property OffsetValue As Integer
         Public ReadOnly Property OptionsBar As New BarOptions()
+        Public ReadOnly Property BarAppearance As New BarAppearances()
         Public ReadOnly Property LinksPersistInfo As LinksInfo
 
         Public ReadOnly Property ItemLinks As IList(Of BarItemLink)
@@ -168,6 +175,8 @@ Namespace DevExpress.XtraBars
                                  Windows.Forms.DockStyle.Left, Windows.Forms.DockStyle.Top)
                 _strip.Name = BarName
                 _strip.Tag = Me
+                If BarAppearance.Normal.Font IsNot Nothing Then _strip.Font = BarAppearance.Normal.Font
+                If BarAppearance.Normal.FontStyleDelta <> FontStyle.Regular Then _strip.Font = New Font(_strip.Font, _strip.Font.Style Or BarAppearance.Normal.FontStyleDelta)
                 _strip.Text = Text
             End If
             For Each it As ToolStripItem In _strip.Items.Cast(Of ToolStripItem)().ToArray()

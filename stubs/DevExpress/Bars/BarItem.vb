@@ -71,6 +71,14 @@ Namespace DevExpress.XtraBars
     <DesignTimeVisible(False), ToolboxItem(False)>
     Public MustInherit Class BarItem
         Inherits Component
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
 
         Private _caption As String = ""
         Private _visibility As BarItemVisibility = BarItemVisibility.Always
@@ -192,11 +200,15 @@ Namespace DevExpress.XtraBars
             Dim img = CurrentImage()
             v.Image = img
             Dim style = If(link IsNot Nothing, link.PaintStyle, PaintStyle)
-            If TypeOf v Is ToolStripButton OrElse TypeOf v Is ToolStripDropDownButton Then
-                v.DisplayStyle = If(img Is Nothing OrElse style = BarItemPaintStyle.CaptionGlyph OrElse style = BarItemPaintStyle.Caption,
-                                    If(img Is Nothing, ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.ImageAndText),
-                                    ToolStripItemDisplayStyle.Image)
-                If v.DisplayStyle = ToolStripItemDisplayStyle.Image AndAlso style = BarItemPaintStyle.Standard AndAlso img Is Nothing Then v.DisplayStyle = ToolStripItemDisplayStyle.Text
+            If TypeOf v Is ToolStripButton OrElse TypeOf v Is ToolStripDropDownItem AndAlso Not TypeOf v Is ToolStripMenuItem Then
+                ' on a bar: text alone without an image, image alone unless the style asks for the caption too
+                If img Is Nothing Then
+                    v.DisplayStyle = ToolStripItemDisplayStyle.Text
+                ElseIf style = BarItemPaintStyle.CaptionGlyph OrElse style = BarItemPaintStyle.Caption Then
+                    v.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+                Else
+                    v.DisplayStyle = ToolStripItemDisplayStyle.Image
+                End If
             End If
         End Sub
 
@@ -320,6 +332,9 @@ Namespace DevExpress.XtraBars
             Dim v As ToolStripDropDownItem
             If inMenu Then v = New ToolStripMenuItem() Else v = New ToolStripDropDownButton()
             Dim fill = Sub()
+                           For Each old As ToolStripItem In v.DropDownItems.Cast(Of ToolStripItem)().ToArray()
+                               old.Dispose()
+                           Next
                            v.DropDownItems.Clear()
                            PopupMenu.FillItems(LinksPersistInfo, v.DropDownItems)
                        End Sub

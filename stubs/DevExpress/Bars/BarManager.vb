@@ -19,7 +19,7 @@ Namespace DevExpress.XtraBars
             Bars = New Bars(Me)
             DockControls = New BarDockControls(Me)
             Categories = New BarManagerCategoryCollection()
-            RepositoryItems = New List(Of Object)()
+            RepositoryItems = New List(Of DevExpress.XtraEditors.Repository.RepositoryItem)()
         End Sub
 
         Public Sub New(container As IContainer)
@@ -32,7 +32,7 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property DockControls As BarDockControls
         Public ReadOnly Property Categories As BarManagerCategoryCollection
         ''' <summary>Editors' repository items that BarEditItems use; kept as the designer gives them.</summary>
-        Public ReadOnly Property RepositoryItems As List(Of Object)
+        Public ReadOnly Property RepositoryItems As List(Of DevExpress.XtraEditors.Repository.RepositoryItem)
         Public Property MaxItemId As Integer
         ''' <summary>An ImageList (or image collection) from which ImageIndex takes item images.</summary>
         Public Property Images As Object
@@ -70,7 +70,7 @@ Namespace DevExpress.XtraBars
         ''' <summary>Puts each bar's ToolStrip into the dock control of its side.</summary>
         Friend Sub Build()
             If _initializing Then Return
-            For Each b As Bar In Bars
+            For Each b In Bars.OrderBy(Function(x) x.DockRow).ThenBy(Function(x) x.DockCol).ToList()
                 b.Attach()
             Next
             _built = True

@@ -21,6 +21,14 @@ Namespace DevExpress.XtraBars.Navigation
 
     Public Class NavigationPageBase
         Inherits Panel
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
         Private _caption As String = ""
         Private _pageVisible As Boolean = True
 
@@ -94,6 +102,7 @@ Namespace DevExpress.XtraBars.Navigation
             Next
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As NavigationPageBase)
+            If Contains(item) Then Return
             MyBase.InsertItem(index, item)
             If item.Parent IsNot _owner Then _owner.Controls.Add(item)
             _owner.PagesChanged()

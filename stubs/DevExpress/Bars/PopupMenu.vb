@@ -7,6 +7,14 @@ Namespace DevExpress.XtraBars
 
     Public Class PopupMenu
         Inherits Component
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
 
         Private _menu As ContextMenuStrip
 

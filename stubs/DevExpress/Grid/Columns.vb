@@ -142,6 +142,10 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
+        Friend Sub SetWidthSilently(w As Integer)
+            _width = Math.Max(w, 1)
+        End Sub
+
         Public ReadOnly Property RealColumnEdit As RepositoryItem
             Get
                 Return _columnEdit

@@ -24,10 +24,55 @@ Namespace DevExpress.XtraGrid
         Private ReadOnly _repository As New DevExpress.XtraEditors.Repository.RepositoryItemCollection()
         Private ReadOnly _navigator As New ControlNavigator()
 
+        Private ReadOnly _caption As New Label() With {.Dock = DockStyle.Top, .Visible = False, .TextAlign = ContentAlignment.MiddleCenter, .Height = 22}
+        Private ReadOnly _footer As New Panel() With {.Dock = DockStyle.Bottom, .Visible = False, .Height = 22}
+        Private ReadOnly _find As New TextBox() With {.Dock = DockStyle.Top, .Visible = False}
+
         Public Sub New()
             Host = New GridHost(Me)
             Host.Dock = DockStyle.Fill
             Controls.Add(Host)
+            Controls.Add(_find)
+            Controls.Add(_caption)
+            Controls.Add(_footer)
+            AddHandler _footer.Paint, AddressOf PaintFooter
+            AddHandler _find.TextChanged, Sub() If TypeOf _mainView Is ColumnView Then DirectCast(_mainView, ColumnView).ApplyFindFilter(_find.Text)
+        End Sub
+
+        ''' Caption, find box and footer of the main view.
+        Friend Sub UpdateChrome(v As ColumnView)
+            If v Is Nothing Then
+                _caption.Visible = False
+                _footer.Visible = False
+                _find.Visible = False
+                Return
+            End If
+            _caption.Visible = v.OptionsView.ShowViewCaption
+            _caption.Text = v.ViewCaption
+            _caption.Height = If(v.ViewCaptionHeight > 0, v.ViewCaptionHeight, 22)
+            v.Appearance.ViewCaption.ApplyTo(_caption)
+            _footer.Visible = v.OptionsView.ShowFooter
+            _find.Visible = v.OptionsFind.AlwaysVisible
+            UpdateFooter()
+        End Sub
+
+        Friend Sub UpdateFooter()
+            If _footer.Visible Then _footer.Invalidate()
+        End Sub
+
+        Private Sub PaintFooter(sender As Object, e As PaintEventArgs)
+            Dim v = TryCast(_mainView, ColumnView)
+            If v Is Nothing Then Return
+            e.Graphics.Clear(v.Appearance.FooterPanel.GetBackColor(SystemColors.Control))
+            For i = 0 To Host.ColumnCount - 1
+                Dim gc = TryCast(Host.Columns(i).Tag, DevExpress.XtraGrid.Columns.GridColumn)
+                If gc Is Nothing OrElse gc.Summary.Count = 0 Then Continue For
+                Dim r = Host.GetColumnDisplayRectangle(i, False)
+                If r.Width <= 0 Then Continue For
+                Dim fr = New Rectangle(r.X + 2, 2, r.Width - 4, _footer.Height - 4)
+                e.Graphics.DrawRectangle(SystemPens.ControlDark, fr)
+                TextRenderer.DrawText(e.Graphics, v.ColumnSummaryText(gc), Font, fr, v.Appearance.FooterPanel.GetForeColor(SystemColors.ControlText), TextFormatFlags.Right Or TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            Next
         End Sub
 
         <DefaultValue(CStr(Nothing))>
@@ -147,8 +192,7 @@ Namespace DevExpress.XtraGrid
         Private Sub BindViews()
             For Each v As BaseView In _views
                 Dim cv = TryCast(v, ColumnView)
-                If cv Is Nothing OrElse cv.IsLookUpView Then Continue For
-                If v Is _mainView Then cv.SetDataSource(_dataSource, _dataMember)
+                If cv IsNot Nothing AndAlso v Is _mainView Then cv.SetDataSource(_dataSource, _dataMember)
             Next
         End Sub
 
@@ -275,7 +319,8 @@ Namespace DevExpress.XtraGrid
             If disposing Then
                 For Each v As BaseView In _views.ToArray()
                     Dim cv = TryCast(v, ColumnView)
-                    If cv IsNot Nothing Then cv.SetDataSource(Nothing, "")
+                    If cv Is Nothing Then Continue For
+                    If cv.IsLookUpView Then cv.DetachHost() Else cv.SetDataSource(Nothing, "")
                 Next
             End If
             MyBase.Dispose(disposing)
@@ -330,6 +375,8 @@ Namespace DevExpress.XtraGrid
         Public Property Buttons As Object
         Public Property TextStringFormat As String = ""
         Public Property Visible As Boolean
+        Public Property Margin As Padding
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject()
     End Class
 
     Public Enum ColumnSortMode

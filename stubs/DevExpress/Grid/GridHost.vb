@@ -54,6 +54,13 @@ Namespace DevExpress.XtraGrid
             DoubleBuffered = True
         End Sub
 
+        ''' Multi-select with a check box per row (drawn in the row indicator).
+        Private ReadOnly Property CheckBoxSelect As Boolean
+            Get
+                Return _view IsNot Nothing AndAlso _view.OptionsSelection.MultiSelect AndAlso _view.OptionsSelection.MultiSelectMode = GridMultiSelectMode.CheckBoxRowSelect
+            End Get
+        End Property
+
         Private ReadOnly Property Banded As BandedGridView
             Get
                 Dim b = TryCast(_view, BandedGridView)
@@ -178,8 +185,9 @@ Namespace DevExpress.XtraGrid
                 End Select
             Next
             ApplyAppearance(DefaultCellStyle, _view.Appearance.Row)
+            ScrollBars = If(ov.ColumnAutoWidth AndAlso _cols.All(Function(c) Not c.OptionsColumn.FixedWidth), ScrollBars.Vertical, ScrollBars.Both)
             ColumnHeadersVisible = ov.ShowColumnHeaders OrElse Banded IsNot Nothing
-            RowHeadersVisible = ov.ShowIndicator
+            RowHeadersVisible = ov.ShowIndicator OrElse CheckBoxSelect
             RowHeadersWidth = If(_view.IndicatorWidth > 0, Math.Max(4, _view.IndicatorWidth), 30)
             RowTemplate.Height = If(_view.RowHeight > 0, _view.RowHeight, 22)
             AutoSizeRowsMode = If(ov.RowAutoHeight, DataGridViewAutoSizeRowsMode.DisplayedCells, DataGridViewAutoSizeRowsMode.None)
@@ -441,6 +449,17 @@ Namespace DevExpress.XtraGrid
             If _view IsNot Nothing Then _view.RaiseMouse(0, e)
             _grid.RaiseMouse(0, e)
             If _editor IsNot Nothing AndAlso Not _editor.Bounds.Contains(e.Location) Then CloseEditorInternal(True)
+            If _view IsNot Nothing AndAlso CheckBoxSelect AndAlso e.Button = MouseButtons.Left Then
+                Dim ht = HitTest(e.X, e.Y)
+                If ht.Type = DataGridViewHitTestType.RowHeader AndAlso ht.RowIndex >= _offset Then
+                    Dim h = HandleAt(ht.RowIndex)
+                    If _view.IsDataRow(h) Then
+                        If _view.IsRowSelected(h) Then _view.UnselectRow(h) Else _view.SelectRow(h)
+                        InvalidateRow(ht.RowIndex)
+                        Return
+                    End If
+                End If
+            End If
             If _view IsNot Nothing Then
                 _downHandle = _view.FocusedRowHandle
                 _downColumn = _view.FocusedColumn
@@ -819,7 +838,13 @@ Namespace DevExpress.XtraGrid
                 PaintIndicator(e)
                 Return
             End If
-            If e.RowIndex < _offset Then Return
+            If e.RowIndex < _offset Then
+                If TypeOf _cols(e.ColumnIndex).ColumnEdit Is RepositoryItemCheckEdit Then
+                    e.Paint(e.ClipBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border)
+                    e.Handled = True
+                End If
+                Return
+            End If
             Dim h = HandleAt(e.RowIndex)
             If _view.IsGroupRow(h) Then
                 Using b As New SolidBrush(_view.Appearance.GroupRow.GetBackColor(SystemColors.ControlLight))
@@ -929,6 +954,14 @@ Namespace DevExpress.XtraGrid
         Private Sub PaintIndicator(e As DataGridViewCellPaintingEventArgs)
             If e.RowIndex < _offset Then Return
             Dim h = HandleAt(e.RowIndex)
+            If CheckBoxSelect AndAlso _view.IsDataRow(h) Then
+                e.Paint(e.ClipBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border)
+                Dim sz = 13
+                Dim pt = New Point(e.CellBounds.X + (e.CellBounds.Width - sz) \ 2, e.CellBounds.Y + (e.CellBounds.Height - sz) \ 2)
+                CheckBoxRenderer.DrawCheckBox(e.Graphics, pt, If(_view.IsRowSelected(h), VisualStyles.CheckBoxState.CheckedNormal, VisualStyles.CheckBoxState.UncheckedNormal))
+                e.Handled = True
+                Return
+            End If
             Dim a As New RowIndicatorCustomDrawEventArgs(e.Graphics, e.CellBounds, h, New AppearanceObject())
             _view.OnCustomDrawRowIndicator(a)
             If a.Handled Then

@@ -74,7 +74,6 @@ Namespace DevExpress.XtraReports.UI
     Public Class Band
         Inherits XRControl
         Public Property PageBreak As PageBreak = PageBreak.None
-        Public Property PrintAtBottom As Boolean
         Public ReadOnly Property SubBands As New List(Of SubBand)
         Public Sub New()
             _size = New SizeF(0, 100)
@@ -201,7 +200,6 @@ Namespace DevExpress.XtraReports.UI
         Inherits Band
         Public ReadOnly Property MultiColumn As New MultiColumn()
         Public ReadOnly Property SortFields As New GroupFieldCollection()
-        Public Property KeepTogetherWithDetailReports As Boolean
         Public Overrides ReadOnly Property BandKind As BandKind
             Get
                 Return BandKind.Detail
@@ -259,7 +257,6 @@ Namespace DevExpress.XtraReports.UI
         Friend CurrentRun As ReportRun
         Public Property DataSource As Object
         Public Property DataMember As String = ""
-        Public Property DataAdapter As Object
         Public Property FilterString As String = ""
         Public ReadOnly Property CalculatedFields As New CalculatedFieldCollection()
         Public ReadOnly Property Bands As BandCollection
@@ -285,23 +282,6 @@ Namespace DevExpress.XtraReports.UI
             If CurrentRun Is Nothing OrElse CurrentRun.Index + 1 >= CurrentRun.Rows.Count Then Return Nothing
             Return CurrentRun.FieldValue(CurrentRun.Rows(CurrentRun.Index + 1), fieldName)
         End Function
-        Public Function GetPreviousColumnValue(fieldName As String) As Object
-            If CurrentRun Is Nothing OrElse CurrentRun.Index <= 0 Then Return Nothing
-            Return CurrentRun.FieldValue(CurrentRun.Rows(CurrentRun.Index - 1), fieldName)
-        End Function
-        Public Function GetCurrentRow() As Object
-            Return If(CurrentRun Is Nothing, Nothing, CurrentRun.CurrentRow)
-        End Function
-        Public ReadOnly Property CurrentRowIndex As Integer
-            Get
-                Return If(CurrentRun Is Nothing, -1, CurrentRun.Index)
-            End Get
-        End Property
-        Public ReadOnly Property RowCount As Integer
-            Get
-                Return If(CurrentRun Is Nothing, ReportData.GetRows(Me).Count, CurrentRun.Rows.Count)
-            End Get
-        End Property
     End Class
 
     Public Class DetailReportBand
@@ -319,11 +299,9 @@ Namespace DevExpress.XtraReports.Parameters
     Public Class Parameter
         Inherits Component
         Public Property Name As String = ""
-        Public Property Description As String = ""
         Public Property Value As Object
         Public Property Type As Type = GetType(String)
         Public Property Visible As Boolean = True
-        Public Property MultiValue As Boolean
     End Class
     Public Class ParameterCollection
         Inherits System.Collections.ObjectModel.Collection(Of Parameter)

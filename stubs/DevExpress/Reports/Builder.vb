@@ -23,11 +23,17 @@ Namespace DevExpress.XtraReports.UI
         End Sub
 
         Friend Function NewRun(rep As XtraReportBase, parent As ReportRun, sink As DocumentSink) As ReportRun
-            Dim run As New ReportRun With {.Report = rep, .Parent = parent, .Builder = Me, .Sink = sink}
+            Dim run As New ReportRun With {.Report = rep, .Parent = parent, .Sink = sink}
             run.Rows = ReportData.GetRows(rep)
             If Not String.IsNullOrEmpty(rep.FilterString) Then
                 Dim f = ExprCompiler.Compile(rep.FilterString)
-                run.Rows = run.Rows.Where(Function(r) ExprCompiler.Truth(f(New RunContext(run, r, SummaryRunning.None)))).ToList()
+                run.Rows = run.Rows.Where(Function(r)
+                                              Try
+                                                  Return ExprCompiler.Truth(f(New RunContext(run, r, SummaryRunning.None)))
+                                              Catch ex As InvalidCastException
+                                                  Return False
+                                              End Try
+                                          End Function).ToList()
             End If
             ' A detail report of a related table prints the child rows of the parent's current row.
             If parent IsNot Nothing AndAlso TypeOf rep Is DetailReportBand AndAlso TypeOf parent.CurrentRow Is DataRowView AndAlso rep.DataMember.Contains(".") Then
@@ -143,7 +149,11 @@ Namespace DevExpress.XtraReports.UI
         Friend Function RenderBand(band As Band, run As ReportRun) As BandOut
             run.BandKind = If(TypeOf band Is SubBand AndAlso band.Parent IsNot Nothing, CType(band.Parent, Band).BandKind, band.BandKind)
             run.Report.CurrentRun = run
+            ' Every control of the band takes its row values first, so handlers can read their siblings.
             ApplyBindings(band, run)
+            For Each c In band.AllControls()
+                ApplyBindings(c, run)
+            Next
             If Not band.RaiseBeforePrint() OrElse Not band.Visible Then Return Nothing
             Dim o As New BandOut With {.Kind = band.BandKind, .DataRow = run.CurrentRow}
             Dim bottom = RenderChildren(band.Controls, run, 0, 0, o)
@@ -189,7 +199,8 @@ Namespace DevExpress.XtraReports.UI
                 Dim v As Object
                 Try
                     v = ExprCompiler.Evaluate(e.Expression, New RunContext(run, run.CurrentRow, running))
-                Catch ex As FormatException
+                Catch ex As Exception
+                    ' A bad expression or a value of the wrong type prints nothing, as a failed expression does.
                     v = Nothing
                 End Try
                 SetProp(c, e.PropertyName, v, If(c.Summary IsNot Nothing AndAlso Not String.IsNullOrEmpty(c.Summary.FormatString), c.Summary.FormatString, ""))
@@ -240,7 +251,6 @@ Namespace DevExpress.XtraReports.UI
 
         ''' <summary>Prints one control at (x, y) of the band; returns its printed height, or -1 when it does not print.</summary>
         Private Function RenderControl(c As XRControl, run As ReportRun, x As Single, y As Single, o As BandOut) As Single
-            ApplyBindings(c, run)
             If Not c.RaiseBeforePrint() Then Return -1
             Dim saved = ApplyRules(c, run)
             Try
@@ -324,7 +334,7 @@ Namespace DevExpress.XtraReports.UI
                 Dim ok As Boolean
                 Try
                     ok = r.Condition <> "" AndAlso ExprCompiler.Truth(ExprCompiler.Evaluate(r.Condition, New RunContext(run, run.CurrentRow, SummaryRunning.None)))
-                Catch ex As FormatException
+                Catch ex As Exception
                     ok = False
                 End Try
                 If Not ok Then Continue For
@@ -352,7 +362,6 @@ Namespace DevExpress.XtraReports.UI
             For r = 0 To t.Rows.Count - 1
                 Dim row = t.Rows(r)
                 tops.Add(rowY)
-                ApplyBindings(row, run)
                 If Not row.RaiseBeforePrint() OrElse Not row.Visible Then Continue For
                 Dim rowH = row.HeightF
                 Dim widths = row.CellWidths()
@@ -365,7 +374,6 @@ Namespace DevExpress.XtraReports.UI
                     cx += cw
                     Dim covered = spans.Any(Function(s) CInt(s(1)) < r AndAlso CInt(s(2)) >= r AndAlso CSng(s(3)) <= left + 0.5 AndAlso CSng(s(4)) >= left + cw - 0.5)
                     If covered Then Continue For
-                    ApplyBindings(cell, run)
                     If Not cell.RaiseBeforePrint() Then Continue For
                     Dim saved = ApplyRules(cell, run)
                     Try
@@ -414,13 +422,19 @@ Namespace DevExpress.XtraReports.UI
             RunBody(child, flow)
             rep.RaiseAfterPrint()
             run.Report.CurrentRun = run
+            ' A subreport laid out in other units (tenths of a millimetre) is scaled to the parent's.
+            Dim k = sr.RootDpi / rep.UnitDpi
             For Each b In flow.Bricks
+                If k <> 1 Then
+                    b.Rect = New RectangleF(b.Rect.X * k, b.Rect.Y * k, b.Rect.Width * k, b.Rect.Height * k)
+                    b.Padding = New RectangleF(b.Padding.X * k, b.Padding.Y * k, b.Padding.Width * k, b.Padding.Height * k)
+                End If
                 o.Bricks.Add(b.Offset(x, y))
             Next
             For Each br In flow.Breaks
-                o.Breaks.Add(y + br)
+                o.Breaks.Add(y + br * k)
             Next
-            Return flow.Height
+            Return flow.Height * k
         End Function
     End Class
 

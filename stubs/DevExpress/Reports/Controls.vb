@@ -34,14 +34,6 @@ Namespace DevExpress.XtraReports.UI
                 Text = RtfToText(value)
             End Set
         End Property
-        Public Property Rtf As String
-            Get
-                Return _rtf
-            End Get
-            Set(value As String)
-                SerializableRtfString = value
-            End Set
-        End Property
         Private Shared Function RtfToText(rtf As String) As String
             If String.IsNullOrEmpty(rtf) Then Return ""
             Dim s = rtf
@@ -66,7 +58,6 @@ Namespace DevExpress.XtraReports.UI
     Public Class XRPageInfo
         Inherits XRLabel
         Public Property PageInfo As PageInfo = PageInfo.NumberOfTotal
-        Public Property StartPageNumber As Integer = 1
         Public Property Format As String
             Get
                 Return TextFormatString
@@ -81,7 +72,6 @@ Namespace DevExpress.XtraReports.UI
         Inherits XRControl
         Public Property LineWidth As Single = 1
         Public Property LineDirection As LineDirection = LineDirection.Horizontal
-        Public Property LineStyle As System.Drawing.Drawing2D.DashStyle = System.Drawing.Drawing2D.DashStyle.Solid
     End Class
 
     Public Class XRPanel
@@ -92,14 +82,12 @@ Namespace DevExpress.XtraReports.UI
         Inherits XRControl
         Public Property Shape As DevExpress.XtraPrinting.Shape.ShapeBase
         Public Property LineWidth As Integer = 1
-        Public Property FillColor As Color = Color.Transparent
     End Class
 
     Public Class XRPictureBox
         Inherits XRControl
         Public Property Image As Image
         Public Property ImageUrl As String = ""
-        Public Property Sizing As Object
     End Class
 
     ''' <summary>Starts a new page at its position in the band.</summary>
@@ -125,7 +113,6 @@ Namespace DevExpress.XtraReports.UI
     Public Class XRSubreport
         Inherits XRControl
         Public Property ReportSource As XtraReport
-        Public Property GenerateOwnPages As Boolean
     End Class
 
     Public Class XRTableCellCollection
@@ -170,12 +157,6 @@ Namespace DevExpress.XtraReports.UI
             Next
             Return res.ToArray()
         End Function
-        Public Sub DeleteColumn(cell As XRTableCell)
-            Dim idx = cell.Index
-            For Each r In Rows
-                If idx < r.Cells.Count Then r.DeleteCell(r.Cells(idx))
-            Next
-        End Sub
     End Class
 
     Public Class XRTableRow
@@ -272,12 +253,6 @@ Namespace DevExpress.XtraReports.UI
             Get
                 Dim i = Index
                 Return If(i > 0, Row.Cells(i - 1), Nothing)
-            End Get
-        End Property
-        Public ReadOnly Property NextCell As XRTableCell
-            Get
-                Dim i = Index
-                Return If(i >= 0 AndAlso i < Row.Cells.Count - 1, Row.Cells(i + 1), Nothing)
             End Get
         End Property
         ''' <summary>Setting the width moves the border with the next cell (or the previous one for the last cell).</summary>

@@ -81,19 +81,17 @@ Namespace DevExpress.XtraPrinting
         Implements IDisposable
         Public Property ContinuousPageNumbering As Boolean = True
         Public ReadOnly Property Pages As New PageList()
-        Public Property Document As Object
         Public ReadOnly Property ExportOptions As New ExportOptions()
-        Public Sub ClearContent()
-            Pages.Clear()
-        End Sub
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 
     ''' <summary>Draws pages on a Graphics; the preview, printing and the exports all use it.</summary>
-    Public Module PagePainter
+    Public NotInheritable Class PagePainter
+        Private Sub New()
+        End Sub
         ''' <summary>Draws a page so that one report unit is scale device units, starting at origin.</summary>
-        Public Sub DrawPage(g As Graphics, page As Page, number As Integer, total As Integer, scale As Single, origin As PointF)
+        Public Shared Sub DrawPage(g As Graphics, page As Page, number As Integer, total As Integer, scale As Single, origin As PointF)
             Dim state = g.Save()
             g.TranslateTransform(origin.X, origin.Y)
             g.ScaleTransform(scale, scale)
@@ -108,7 +106,7 @@ Namespace DevExpress.XtraPrinting
             g.Restore(state)
         End Sub
 
-        Public Function BrickText(b As Brick, number As Integer, total As Integer) As String
+        Public Shared Function BrickText(b As Brick, number As Integer, total As Integer) As String
             If b.PageInfo = PageInfo.None Then Return If(b.Text, "")
             Dim fmt = b.PageInfoFormat
             Select Case b.PageInfo
@@ -126,9 +124,9 @@ Namespace DevExpress.XtraPrinting
             Return b.Text
         End Function
 
-        Private ReadOnly fontCache As New Dictionary(Of String, Font)
+        Private Shared ReadOnly fontCache As New Dictionary(Of String, Font)
         ''' <summary>The brick's font sized in report units, so that it scales with the drawing.</summary>
-        Friend Function WorldFont(f As Font, dpi As Single) As Font
+        Friend Shared Function WorldFont(f As Font, dpi As Single) As Font
             If f Is Nothing Then f = New Font("Times New Roman", 9.75F)
             Dim key = f.Name & "|" & f.SizeInPoints & "|" & CInt(f.Style) & "|" & dpi
             Dim res As Font = Nothing
@@ -141,7 +139,7 @@ Namespace DevExpress.XtraPrinting
             Return res
         End Function
 
-        Friend Function MakeFormat(a As TextAlignment, wrap As Boolean) As StringFormat
+        Friend Shared Function MakeFormat(a As TextAlignment, wrap As Boolean) As StringFormat
             Dim sf As New StringFormat(StringFormat.GenericTypographic)
             sf.FormatFlags = sf.FormatFlags And Not StringFormatFlags.NoClip
             sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.MeasureTrailingSpaces
@@ -153,7 +151,7 @@ Namespace DevExpress.XtraPrinting
             Return sf
         End Function
 
-        Private Sub DrawBrick(g As Graphics, b As Brick, dpi As Single, number As Integer, total As Integer)
+        Private Shared Sub DrawBrick(g As Graphics, b As Brick, dpi As Single, number As Integer, total As Integer)
             Dim r = b.Rect
             Select Case b.Kind
                 Case BrickKind.Line
@@ -205,7 +203,7 @@ Namespace DevExpress.XtraPrinting
         End Sub
 
         ''' <summary>A page drawn on a white bitmap at the given resolution.</summary>
-        Public Function RenderPage(page As Page, number As Integer, total As Integer, resolution As Single) As Bitmap
+        Public Shared Function RenderPage(page As Page, number As Integer, total As Integer, resolution As Single) As Bitmap
             Dim scale = resolution / page.Dpi
             Dim bmp As New Bitmap(Math.Max(1, CInt(page.PageSize.Width * scale)), Math.Max(1, CInt(page.PageSize.Height * scale)))
             bmp.SetResolution(resolution, resolution)
@@ -216,5 +214,5 @@ Namespace DevExpress.XtraPrinting
             End Using
             Return bmp
         End Function
-    End Module
+    End Class
 End Namespace

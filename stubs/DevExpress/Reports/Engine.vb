@@ -78,7 +78,6 @@ Namespace DevExpress.XtraReports.UI
         Public Rows As List(Of Object)
         Public Index As Integer = -1
         Public Parent As ReportRun
-        Public Builder As DocumentBuilder
         Public Sink As DocumentSink
         ' Current band being printed and, for groups, the range of rows (start, end inclusive) of each level.
         Public BandKind As BandKind
@@ -157,6 +156,8 @@ Namespace DevExpress.XtraReports.UI
         Public Overrides Function Aggregate(func As String, arg As Func(Of ExprContext, Object)) As Object
             Dim first, last As Integer
             Dim rows = run.Range(running, first, last)
+            If rows Is Nothing Then rows = New List(Of Object)
+            last = Math.Min(last, rows.Count - 1)
             Dim cur = If(rows Is Nothing, -1, rows.IndexOf(row))
             Dim values As New List(Of Object)
             Dim upTo = If(func = "recordnumber" OrElse func = "runningsum", Math.Min(last, If(cur < 0, last, cur)), last)
@@ -207,7 +208,7 @@ Namespace DevExpress.XtraReports.UI
     Friend MustInherit Class DocumentSink
         Public PageRows As New List(Of Object)
         Public PageRun As ReportRun
-        Private ReadOnly lastMerged As New Dictionary(Of Object, Brick)
+        Private ReadOnly lastMerged As New Dictionary(Of Object, Tuple(Of List(Of Brick), Brick))
         Public MustOverride Sub Place(o As BandOut)
         Public Overridable Sub ReportHeaderDone()
         End Sub
@@ -216,8 +217,9 @@ Namespace DevExpress.XtraReports.UI
             Dim c = TryCast(b.Source, XRControl)
             If c IsNot Nothing AndAlso c.ProcessDuplicatesMode <> ProcessDuplicatesMode.Leave Then
                 Dim key = If(c.ProcessDuplicatesTarget = ProcessDuplicatesTarget.Tag, ExprCompiler.Str(c.Tag), b.Text)
-                Dim prev As Brick = Nothing
-                If lastMerged.TryGetValue(c, prev) AndAlso target.Contains(prev) AndAlso ExprCompiler.Str(prev.Source2) = key AndAlso
+                Dim last As Tuple(Of List(Of Brick), Brick) = Nothing
+                Dim prev As Brick = If(lastMerged.TryGetValue(c, last) AndAlso last.Item1 Is target, last.Item2, Nothing)
+                If prev IsNot Nothing AndAlso ExprCompiler.Str(prev.Source2) = key AndAlso
                     Math.Abs(prev.Rect.Bottom - b.Rect.Top) < 0.5 AndAlso Math.Abs(prev.Rect.Left - b.Rect.Left) < 0.5 Then
                     If c.ProcessDuplicatesMode = ProcessDuplicatesMode.Merge Then
                         prev.Rect = RectangleF.FromLTRB(prev.Rect.Left, prev.Rect.Top, prev.Rect.Right, b.Rect.Bottom)
@@ -226,7 +228,7 @@ Namespace DevExpress.XtraReports.UI
                     b.Text = ""
                 End If
                 b.Source2 = key
-                lastMerged(c) = b
+                lastMerged(c) = Tuple.Create(target, b)
             End If
             target.Add(b)
         End Sub

@@ -1,4 +1,4 @@
-' Stand-in for the DevExpress report exports: a PDF (each page as a picture with its text under it), an Excel
+' Stand-in for the DevExpress report exports: a PDF (each page as a picture with its text over it, invisible), an Excel
 ' workbook through EPPlus (text boxes placed on a grid of the pages' edges) and a picture of all pages.
 Imports System.IO
 Imports System.Text
@@ -13,8 +13,8 @@ Namespace DevExpress.XtraReports.UI
             Dim pdf As New PdfWriter(output)
             Dim n = rep.Pages.Count
             Dim pageIds As New List(Of Integer)
-            ' Objects 1, 2 and 3 are the catalog, the page tree and the font; pages follow.
-            pdf.Reserve(3)
+            ' Objects 1 to 5 are the catalog, the page tree, the font, its CID font and its ToUnicode map; pages follow.
+            pdf.Reserve(5)
             For i = 0 To n - 1
                 Dim p = rep.Pages(i)
                 Dim nums = rep.PageNumbers(i)
@@ -29,34 +29,45 @@ Namespace DevExpress.XtraReports.UI
                 ' The text, invisible (render mode 3), over the picture so that it can be found and copied.
                 For Each b In p.Bricks.Where(Function(x) x.Kind = BrickKind.Text)
                     Dim t = PdfText(PagePainter.BrickText(b, nums(0), nums(1)))
-                    If t.Trim() = "" Then Continue For
+                    If t = "" Then Continue For
                     Dim size = If(b.Font Is Nothing, 9.75F, b.Font.SizeInPoints)
                     Dim x = (b.Rect.X + b.Padding.Left) / p.Dpi * 72, y = h - (b.Rect.Y + b.Padding.Top) / p.Dpi * 72 - size
-                    sb.AppendFormat(Globalization.CultureInfo.InvariantCulture, "BT 3 Tr /F1 {0:0.##} Tf {1:0.##} {2:0.##} Td ({3}) Tj ET" & vbLf, size, x, y, t)
+                    ' Squeezed (Tz) to the box width, counting half an em a character.
+                    Dim boxW = (b.Rect.Width - b.Padding.Left - b.Padding.Width) / p.Dpi * 72
+                    Dim scaleX = Math.Max(1, Math.Min(100, boxW / (t.Length / 4 * 0.5 * size) * 100))
+                    sb.AppendFormat(Globalization.CultureInfo.InvariantCulture, "BT 3 Tr {4:0.#} Tz /F1 {0:0.##} Tf {1:0.##} {2:0.##} Td <{3}> Tj ET" & vbLf, size, x, y, t, scaleX)
                 Next
-                Dim contentId = pdf.AddStream("", Encoding.GetEncoding(1252).GetBytes(sb.ToString()))
+                Dim contentId = pdf.AddStream("", Encoding.ASCII.GetBytes(sb.ToString()))
                 pageIds.Add(pdf.AddObject(String.Format(Globalization.CultureInfo.InvariantCulture,
                     "<< /Type /Page /Parent 2 0 R /MediaBox [0 0 {0:0.##} {1:0.##}] /Resources << /Font << /F1 3 0 R >> /XObject << /Im1 {2} 0 R >> >> /Contents {3} 0 R >>",
                     w, h, imgId, contentId)))
             Next
             pdf.SetObject(1, "<< /Type /Catalog /Pages 2 0 R >>")
             pdf.SetObject(2, "<< /Type /Pages /Kids [" & String.Join(" ", pageIds.Select(Function(id) id & " 0 R")) & "] /Count " & n & " >>")
-            pdf.SetObject(3, "<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica /Encoding /WinAnsiEncoding >>")
+            ' The text font: code = UTF-16 unit, with a ToUnicode map so that readers extract the text as written.
+            pdf.SetObject(3, "<< /Type /Font /Subtype /Type0 /BaseFont /Helvetica /Encoding /Identity-H /DescendantFonts [4 0 R] /ToUnicode 5 0 R >>")
+            pdf.SetObject(4, "<< /Type /Font /Subtype /CIDFontType2 /BaseFont /Helvetica /CIDSystemInfo << /Registry (Adobe) /Ordering (Identity) /Supplement 0 >> /DW 500 " &
+                "/FontDescriptor << /Type /FontDescriptor /FontName /Helvetica /Flags 32 /FontBBox [-166 -225 1000 931] /ItalicAngle 0 /Ascent 718 /Descent -207 /CapHeight 718 /StemV 88 >> >>")
+            Dim cmap As New StringBuilder("/CIDInit /ProcSet findresource begin 12 dict begin begincmap /CIDSystemInfo << /Registry (Adobe) /Ordering (UCS) /Supplement 0 >> def " &
+                "/CMapName /Adobe-Identity-UCS def /CMapType 2 def 1 begincodespacerange <0000> <FFFF> endcodespacerange" & vbLf)
+            For hi = 0 To 255 Step 128
+                cmap.Append("128 beginbfrange" & vbLf)
+                For k = hi To hi + 127
+                    cmap.AppendFormat("<{0:X2}00> <{0:X2}FF> <{0:X2}00>" & vbLf, k)
+                Next
+                cmap.Append("endbfrange" & vbLf)
+            Next
+            cmap.Append("endcmap CMapName currentdict /CMap defineresource pop end end")
+            pdf.SetStream(5, Encoding.ASCII.GetBytes(cmap.ToString()))
             pdf.Finish(1)
         End Sub
 
-        ''' <summary>Text for a PDF string in WinAnsi: accents that WinAnsi lacks are dropped, ( ) \ escaped.</summary>
+        ''' <summary>Text as a PDF hex string of UTF-16 units (line breaks become spaces).</summary>
         Private Function PdfText(s As String) As String
+            Dim t = s.Replace(vbCr, "").Replace(vbLf, " ").Replace(vbTab, " ").Trim()
             Dim sb As New StringBuilder()
-            For Each ch In s.Normalize(NormalizationForm.FormD)
-                If Globalization.CharUnicodeInfo.GetUnicodeCategory(ch) = Globalization.UnicodeCategory.NonSpacingMark Then Continue For
-                Dim c = ch
-                If c = "đ"c Then c = "d"c
-                If c = "Đ"c Then c = "D"c
-                If c = vbCr OrElse c = vbLf OrElse c = vbTab Then c = " "c
-                If AscW(c) > 255 Then c = "?"c
-                If c = "("c OrElse c = ")"c OrElse c = "\"c Then sb.Append("\"c)
-                sb.Append(c)
+            For Each ch In t
+                sb.Append(AscW(ch).ToString("X4"))
             Next
             Return sb.ToString()
         End Function
@@ -117,6 +128,13 @@ Namespace DevExpress.XtraReports.UI
                 Write(vbLf & "endstream" & vbLf & "endobj" & vbLf)
                 Return id
             End Function
+            Public Sub SetStream(id As Integer, data As Byte())
+                Dim z = Zlib(data)
+                offsets(id - 1) = out.Position - start
+                Write(id & " 0 obj" & vbLf & "<< /Filter /FlateDecode /Length " & z.Length & " >>" & vbLf & "stream" & vbLf)
+                out.Write(z, 0, z.Length)
+                Write(vbLf & "endstream" & vbLf & "endobj" & vbLf)
+            End Sub
             Public Sub SetObject(id As Integer, body As String)
                 offsets(id - 1) = out.Position - start
                 Write(id & " 0 obj" & vbLf & body & vbLf & "endobj" & vbLf)
@@ -171,25 +189,36 @@ Namespace DevExpress.XtraReports.UI
             ws.View.ShowGridLines = options IsNot Nothing AndAlso options.ShowGridLines
             Dim boxes As New List(Of Tuple(Of Brick, RectangleF, String))
             Dim offset As Single = 0
-            Dim dpi As Single = 100
-            For i = 0 To rep.Pages.Count - 1
+            ' As one sheet: page headers and top margins only from the first page, footers only from the last.
+            Dim lastPage = rep.Pages.Count - 1
+            For i = 0 To lastPage
                 Dim p = rep.Pages(i)
                 Dim nums = rep.PageNumbers(i)
-                dpi = p.Dpi
                 Dim k = 100.0F / p.Dpi
-                For Each b In p.Bricks
-                    If b.Kind <> BrickKind.Text AndAlso b.Kind <> BrickKind.Frame Then Continue For
-                    Dim r As New RectangleF(CSng(Math.Round(b.Rect.X * k)), CSng(Math.Round(b.Rect.Y * k + offset)), CSng(Math.Round(b.Rect.Width * k)), CSng(Math.Round(b.Rect.Height * k)))
+                Dim kept = p.Bricks.Where(Function(b)
+                                              If b.Kind <> BrickKind.Text AndAlso b.Kind <> BrickKind.Frame Then Return False
+                                              Dim c = TryCast(b.Source, XRControl)
+                                              Dim band = If(c Is Nothing, Nothing, c.Band)
+                                              If band Is Nothing Then Return True
+                                              Select Case band.BandKind
+                                                  Case BandKind.PageHeader, BandKind.TopMargin : Return i = 0
+                                                  Case BandKind.PageFooter, BandKind.BottomMargin : Return i = lastPage
+                                              End Select
+                                              Return True
+                                          End Function).ToList()
+                If kept.Count = 0 Then Continue For
+                Dim top = kept.Min(Function(b) b.Rect.Top)
+                For Each b In kept
+                    Dim r As New RectangleF(CSng(Math.Round(b.Rect.X * k)), CSng(Math.Round((b.Rect.Y - top) * k + offset)), CSng(Math.Round(b.Rect.Width * k)), CSng(Math.Round(b.Rect.Height * k)))
                     If r.Width < 1 OrElse r.Height < 1 Then Continue For
                     boxes.Add(Tuple.Create(b, r, PagePainter.BrickText(b, nums(0), nums(1))))
                 Next
-                offset += CSng(Math.Round(p.PageSize.Height * k))
+                offset += CSng(Math.Round((kept.Max(Function(b) b.Rect.Bottom) - top) * k))
             Next
             If boxes.Count = 0 Then Return
-            Dim xs = boxes.SelectMany(Function(t) {t.Item2.Left, t.Item2.Right}).Distinct().OrderBy(Function(v) v).ToList()
-            Dim ys = boxes.SelectMany(Function(t) {t.Item2.Top, t.Item2.Bottom}).Distinct().OrderBy(Function(v) v).ToList()
-            Dim colOf = xs.Select(Function(v, i) New With {v, i}).ToDictionary(Function(a) a.v, Function(a) a.i + 1)
-            Dim rowOf = ys.Select(Function(v, i) New With {v, i}).ToDictionary(Function(a) a.v, Function(a) a.i + 1)
+            Dim xs As List(Of Single) = Nothing, ys As List(Of Single) = Nothing
+            Dim colOf = GridLines(boxes.SelectMany(Function(t) {t.Item2.Left, t.Item2.Right}), xs)
+            Dim rowOf = GridLines(boxes.SelectMany(Function(t) {t.Item2.Top, t.Item2.Bottom}), ys)
             For c = 0 To xs.Count - 2
                 ws.Column(c + 1).Width = Math.Max(0.5, (xs(c + 1) - xs(c)) / 100.0 * 96 / 7)
             Next
@@ -200,6 +229,7 @@ Namespace DevExpress.XtraReports.UI
             For Each t In boxes
                 Dim b = t.Item1
                 Dim c1 = colOf(t.Item2.Left), c2 = colOf(t.Item2.Right) - 1, r1 = rowOf(t.Item2.Top), r2 = rowOf(t.Item2.Bottom) - 1
+                If c2 < c1 OrElse r2 < r1 Then Continue For
                 Dim rng = ws.Cells(r1, c1, r2, c2)
                 Dim free = True
                 For rr = r1 To r2
@@ -245,6 +275,17 @@ Namespace DevExpress.XtraReports.UI
                 End If
             Next
         End Sub
+
+        ''' <summary>Grid lines from box edges; edges closer than 3 hundredths of an inch share a line. Maps each edge to its line (1-based).</summary>
+        Private Function GridLines(edges As IEnumerable(Of Single), ByRef lines As List(Of Single)) As Dictionary(Of Single, Integer)
+            lines = New List(Of Single)
+            Dim map As New Dictionary(Of Single, Integer)
+            For Each v In edges.Distinct().OrderBy(Function(e) e)
+                If lines.Count = 0 OrElse v - lines(lines.Count - 1) >= 3 Then lines.Add(v)
+                map(v) = lines.Count
+            Next
+            Return map
+        End Function
 
         ' ---------------- picture ----------------
         ''' <summary>All pages, one below the other, on one picture.</summary>

@@ -184,7 +184,6 @@ Namespace DevExpress.XtraReports.UI
         Public Property Func As SummaryFunc = SummaryFunc.Sum
         Public Property Running As SummaryRunning = SummaryRunning.None
         Public Property FormatString As String = ""
-        Public Property IgnoreNullValues As Boolean
         Public Sub New()
         End Sub
         Public Sub New(running As SummaryRunning)
@@ -247,7 +246,6 @@ Namespace DevExpress.XtraReports.UI
 
         Public Event BeforePrint As System.Drawing.Printing.PrintEventHandler
         Public Event AfterPrint As EventHandler
-        Public Event PrintOnPage As EventHandler
 
         Public Property Name As String = ""
         Public Overridable Property Text As String = ""
@@ -278,9 +276,6 @@ Namespace DevExpress.XtraReports.UI
         Public Property ProcessDuplicatesMode As ProcessDuplicatesMode = ProcessDuplicatesMode.Leave
         Public Property ProcessDuplicatesTarget As ProcessDuplicatesTarget = ProcessDuplicatesTarget.Value
         Public Property Summary As XRSummary = New XRSummary()
-        Public Property AnchorVertical As Object
-        Public Property AnchorHorizontal As Object
-        Public Property StyleName As String = ""
         Public ReadOnly Property StylePriority As New StylePriority()
         Public ReadOnly Property DataBindings As New XRBindingCollection()
         Public ReadOnly Property ExpressionBindings As New ExpressionBindingCollection()
@@ -533,9 +528,6 @@ Namespace DevExpress.XtraReports.UI
         End Function
         Friend Overridable Function ChildItems() As IEnumerable(Of XRControl)
             Return If(_controls, CType(New List(Of XRControl), IEnumerable(Of XRControl)))
-        End Function
-        Public Function FindControl(name As String, ignoreCase As Boolean) As XRControl
-            Return AllControls().FirstOrDefault(Function(c) String.Compare(c.Name, name, ignoreCase) = 0)
         End Function
     End Class
 End Namespace

@@ -17,19 +17,22 @@ Namespace DevExpress.XtraReports.UI
 
         Public Property Version As String = ""
         Public Property ScriptLanguage As ScriptLanguage = ScriptLanguage.CSharp
-        Public Property ScriptsSource As String = ""
         Public Property PaperKind As PaperKind = PaperKind.Letter
-        Public Property PaperName As String = ""
+        Private _landscape As Boolean
+        ''' <summary>Turning the page swaps a set page width and height.</summary>
         Public Property Landscape As Boolean
+            Get
+                Return _landscape
+            End Get
+            Set(value As Boolean)
+                If value <> _landscape AndAlso _pageW > 0 AndAlso _pageH > 0 AndAlso (_pageW > _pageH) <> value Then
+                    Dim t = _pageW : _pageW = _pageH : _pageH = t
+                End If
+                _landscape = value
+            End Set
+        End Property
         Public Property SnapGridSize As Single
         Public Property DisplayName As String = ""
-        Public Property RequestParameters As Boolean = True
-        Public Property ShowPrintMarginsWarning As Boolean = True
-        Public Property ShowPrintStatusDialog As Boolean = True
-        Public Property ShowPreviewMarginLines As Boolean = True
-        Public Property DrawGrid As Boolean
-        Public Property DrawWatermark As Boolean
-        Public Property PrinterName As String = ""
         Public ReadOnly Property Parameters As New ParameterCollection()
         Public ReadOnly Property FormattingRuleSheet As New FormattingRuleCollection()
 
@@ -88,19 +91,18 @@ Namespace DevExpress.XtraReports.UI
         Friend ReadOnly Property PageSizeF As SizeF
             Get
                 Dim w As Single = _pageW, h As Single = _pageH
-                If w <= 0 OrElse h <= 0 OrElse PaperKind <> PaperKind.Custom AndAlso w <= 0 Then
-                    Dim inch As SizeF
-                    Select Case PaperKind
-                        Case PaperKind.A4 : inch = New SizeF(8.27F, 11.69F)
-                        Case PaperKind.A3 : inch = New SizeF(11.69F, 16.54F)
-                        Case PaperKind.A5 : inch = New SizeF(5.83F, 8.27F)
-                        Case PaperKind.Legal : inch = New SizeF(8.5F, 14)
-                        Case Else : inch = New SizeF(8.5F, 11)
-                    End Select
-                    If w <= 0 Then w = inch.Width * UnitDpi
-                    If h <= 0 Then h = inch.Height * UnitDpi
-                End If
-                If Landscape = (w < h) Then
+                If w > 0 AndAlso h > 0 Then Return New SizeF(w, h)
+                Dim inch As SizeF
+                Select Case PaperKind
+                    Case PaperKind.A4, PaperKind.A4Rotated : inch = New SizeF(8.27F, 11.69F)
+                    Case PaperKind.A3, PaperKind.A3Rotated : inch = New SizeF(11.69F, 16.54F)
+                    Case PaperKind.A5, PaperKind.A5Rotated : inch = New SizeF(5.83F, 8.27F)
+                    Case PaperKind.Legal : inch = New SizeF(8.5F, 14)
+                    Case Else : inch = New SizeF(8.5F, 11)
+                End Select
+                w = CSng(Math.Round(inch.Width * UnitDpi))
+                h = CSng(Math.Round(inch.Height * UnitDpi))
+                If Landscape OrElse PaperKind.ToString().EndsWith("Rotated") Then
                     Dim t = w : w = h : h = t
                 End If
                 Return New SizeF(w, h)
@@ -129,7 +131,8 @@ Namespace DevExpress.XtraReports.UI
             If RaiseBeforePrint() Then
                 Dim b As New DocumentBuilder(Me)
                 b.Build()
-                _ps.Pages.AddRange(b.Pages)
+                ' A report that prints nothing (no bands, no rows) has no pages.
+                If b.Pages.Any(Function(pg) pg.Bricks.Count > 0) Then _ps.Pages.AddRange(b.Pages)
                 RaiseAfterPrint()
             End If
             documentBuilt = True
@@ -278,7 +281,6 @@ Namespace DevExpress.XtraReports.UI
     Public Class ReportPrintTool
         Implements IDisposable
         Public ReadOnly Property Report As XtraReport
-        Public Property AutoShowParametersPanel As Boolean = True
         Public Sub New(report As XtraReport)
             Me.Report = report
         End Sub
@@ -325,6 +327,9 @@ Namespace DevExpress.XtraReports.UI
             doc.DefaultPageSettings.Margins = New Margins(0, 0, 0, 0)
             Dim i = 0
             AddHandler doc.BeginPrint, Sub() i = 0
+            AddHandler doc.QueryPageSettings, Sub(s, e)
+                                                  If i < rep.Pages.Count Then e.PageSettings.Landscape = rep.Pages(i).PageSize.Width > rep.Pages(i).PageSize.Height
+                                              End Sub
             AddHandler doc.PrintPage, Sub(s, e)
                                           If rep.Pages.Count = 0 Then e.HasMorePages = False : Return
                                           Dim p = rep.Pages(i)

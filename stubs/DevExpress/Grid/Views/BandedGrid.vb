@@ -156,6 +156,10 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
             Return DirectCast(MyBase.Add(), BandedGridColumn)
         End Function
 
+        Public Shadows Sub Add(column As GridColumn)
+            MyBase.Add(column)
+        End Sub
+
         Public Shadows Function AddField(fieldName As String) As BandedGridColumn
             Return DirectCast(MyBase.AddField(fieldName), BandedGridColumn)
         End Function

@@ -76,6 +76,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             If _grid IsNot Nothing Then _grid.Host.Focus()
         End Sub
 
+        Public Overridable Sub SaveLayoutToXml(path As String)
+        End Sub
+
+        Public Overridable Sub RestoreLayoutFromXml(path As String)
+        End Sub
+
         Public Sub Invalidate()
             If _grid IsNot Nothing Then _grid.Host.Invalidate()
         End Sub
@@ -1001,11 +1007,18 @@ Namespace DevExpress.XtraGrid.Views.Base
             If Host IsNot Nothing Then Host.CloseEditorInternal(True)
             CommitNewRow()
             _focused = value
-            If Not OptionsSelection.MultiSelect Then
+            If Not OptionsSelection.MultiSelect OrElse moveHost Then
                 _selRows.Clear()
                 _selCells.Clear()
+                If OptionsSelection.MultiSelect AndAlso IsValidRowHandle(value) Then
+                    _selRows.Add(value)
+                    If OptionsSelection.MultiSelectMode = GridMultiSelectMode.CellSelect AndAlso FocusedColumn IsNot Nothing Then _selCells(value) = New List(Of GridColumn) From {FocusedColumn}
+                End If
             End If
-            If moveHost AndAlso Host IsNot Nothing Then Host.ShowFocus()
+            If moveHost AndAlso Host IsNot Nothing Then
+                Host.ShowFocus()
+                Host.PushSelection()
+            End If
             OnFocusedRowChanged(old, value)
         End Sub
 
@@ -1166,7 +1179,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' Handles of the selected rows in display order; without multi-select, the focused row.
         Public Function GetSelectedRows() As Integer()
-            If Host IsNot Nothing Then Host.PullSelection()
             If Not OptionsSelection.MultiSelect Then
                 Dim f = FocusedRowHandle
                 Return If(IsValidRowHandle(f), {f}, New Integer() {})
@@ -1175,7 +1187,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         Public Function GetSelectedCells(rowHandle As Integer) As GridColumn()
-            If Host IsNot Nothing Then Host.PullSelection()
             If Not OptionsSelection.MultiSelect OrElse OptionsSelection.MultiSelectMode <> GridMultiSelectMode.CellSelect Then
                 If GetSelectedRows().Contains(rowHandle) Then Return GetVisibleColumns().ToArray()
                 Return New GridColumn() {}
@@ -1318,16 +1329,14 @@ Namespace DevExpress.XtraGrid.Views.Base
                 item = Activator.CreateInstance(t)
                 _list.Add(item)
             End If
-            _newRow = item
             _dirty = True
             EnsureRows()
-            Dim h = NewRowHandle()
+            Dim li = _list.IndexOf(item)
+            Dim h = If(li < 0, GridControl.InvalidRowHandle, _rows.IndexOf(li))
+            If Host IsNot Nothing Then Host.SyncRows()
+            SetFocused(h, True)
+            _newRow = item
             RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(h))
-            RowsChanged()
-            Dim old = _focused
-            _focused = h
-            If Host IsNot Nothing Then Host.ShowFocus()
-            If old <> h Then OnFocusedRowChanged(old, h)
         End Sub
 
         Public Sub DeleteRow(rowHandle As Integer)
@@ -1460,6 +1469,37 @@ Namespace DevExpress.XtraGrid.Views.Base
             _columns.NormalizeVisibleIndexes()
             _dirty = True
             If Host IsNot Nothing Then Host.SyncAll()
+        End Sub
+
+        ''' Saves the columns' visibility, order, width, sorting and grouping.
+        Public Overrides Sub SaveLayoutToXml(path As String)
+            Dim root As New XElement("Layout")
+            For Each c In _columns
+                root.Add(New XElement("Column", New XAttribute("Name", c.Name), New XAttribute("FieldName", c.FieldName),
+                                      New XAttribute("VisibleIndex", c.VisibleIndex), New XAttribute("Width", c.Width),
+                                      New XAttribute("SortOrder", CInt(c.SortOrder)), New XAttribute("SortIndex", _sortInfo.IndexOf(c))))
+            Next
+            root.Add(New XAttribute("GroupCount", GroupCount))
+            root.Save(path)
+        End Sub
+
+        Public Overrides Sub RestoreLayoutFromXml(path As String)
+            Dim root = XElement.Load(path)
+            BeginUpdate()
+            Try
+                Dim sorts As New List(Of KeyValuePair(Of Integer, GridColumnSortInfo))
+                For Each x In root.Elements("Column")
+                    Dim c = If(_columns.ColumnByName(CStr(x.@Name)), _columns.ColumnByFieldName(CStr(x.@FieldName)))
+                    If c Is Nothing Then Continue For
+                    c.SetWidthSilently(CInt(x.@Width))
+                    c.RawVisibleIndex = CInt(x.@VisibleIndex)
+                    If CInt(x.@SortIndex) >= 0 Then sorts.Add(New KeyValuePair(Of Integer, GridColumnSortInfo)(CInt(x.@SortIndex), New GridColumnSortInfo(c, CType(CInt(x.@SortOrder), DevExpress.Data.ColumnSortOrder))))
+                Next
+                _columns.NormalizeVisibleIndexes()
+                _sortInfo.ClearAndAddRange(sorts.OrderBy(Function(k) k.Key).Select(Function(k) k.Value).ToArray(), CInt(If(root.@GroupCount, "0")))
+            Finally
+                EndUpdate()
+            End Try
         End Sub
 
         ' ---- sort, group ----
@@ -1793,6 +1833,12 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Sub OnRowStyle(e As RowStyleEventArgs)
             RaiseEvent RowStyle(Me, e)
         End Sub
+
+        Friend ReadOnly Property HasCustomDrawCell As Boolean
+            Get
+                Return CustomDrawCellEvent IsNot Nothing
+            End Get
+        End Property
 
         Friend Sub OnCustomDrawCell(e As RowCellCustomDrawEventArgs)
             RaiseEvent CustomDrawCell(Me, e)

@@ -12,10 +12,10 @@ Namespace DevExpress.Data.Filtering
             If String.IsNullOrWhiteSpace(criteria) Then Return Nothing
             Return New CriteriaOperator(criteria)
         End Function
-        Public Shared Function ToString(op As CriteriaOperator) As String
+        Public Shared Overloads Function ToString(op As CriteriaOperator) As String
             Return If(op Is Nothing, "", op.Expression)
         End Function
-        Public Overrides Function ToString() As String
+        Public Overloads Overrides Function ToString() As String
             Return Expression
         End Function
     End Class

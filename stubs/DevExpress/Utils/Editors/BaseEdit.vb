@@ -36,6 +36,12 @@ Namespace DevExpress.XtraEditors
         BottomRight = 12
     End Enum
 
+    Public Enum WaitAnimationOptions
+        [Default] = 0
+        Indicator = 1
+        Panel = 2
+    End Enum
+
     Public Class BaseEdit
         Inherits Control
 

@@ -238,7 +238,7 @@ Namespace DevExpress.XtraEditors.Controls
         End Property
         Public ReadOnly Property VisibleCount As Integer
             Get
-                Return Me.Count(Function(c) c.Visible)
+                Return Enumerable.Count(Me, Function(c) c.Visible)
             End Get
         End Property
     End Class
@@ -317,8 +317,8 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class RadioGroupItemCollection
         Inherits Collection(Of RadioGroupItem)
         Public Event CollectionChanged As EventHandler
-        Public Sub AddRange(items As RadioGroupItem())
-            For Each i In items
+        Public Sub AddRange(newItems As RadioGroupItem())
+            For Each i In newItems
                 Items.Add(i)
             Next
             RaiseEvent CollectionChanged(Me, EventArgs.Empty)
@@ -338,8 +338,8 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class ComboBoxItemCollection
         Inherits Collection(Of Object)
         Public Event CollectionChanged As EventHandler
-        Public Sub AddRange(items As Object())
-            For Each i In items
+        Public Sub AddRange(newItems As Object())
+            For Each i In newItems
                 Items.Add(i)
             Next
             RaiseEvent CollectionChanged(Me, EventArgs.Empty)

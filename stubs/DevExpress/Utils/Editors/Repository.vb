@@ -103,7 +103,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         ''' <summary>Makes a new editor of this item's kind that uses this item as its Properties (same settings and events).</summary>
-        Public Function CreateEditor() As BaseEdit
+        Public Overridable Function CreateEditor() As BaseEdit
             Dim ed As BaseEdit = CreateEditorCore()
             ed.AttachProperties(Me)
             Return ed
@@ -182,6 +182,23 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Sub RaiseValidating(sender As Object, e As CancelEventArgs)
             RaiseEvent Validating(sender, e)
         End Sub
+    End Class
+
+    ''' <summary>The repository items of a grid or bar manager.</summary>
+    Public Class RepositoryItemCollection
+        Inherits System.Collections.ObjectModel.Collection(Of RepositoryItem)
+        Public Sub New()
+        End Sub
+        Public Sub AddRange(newItems As RepositoryItem())
+            For Each i In newItems
+                Add(i)
+            Next
+        End Sub
+        Default Public Overloads ReadOnly Property Item(name As String) As RepositoryItem
+            Get
+                Return Me.FirstOrDefault(Function(i) i.Name = name)
+            End Get
+        End Property
     End Class
 
     Public Class RepositoryItemTextEdit
@@ -473,6 +490,19 @@ Namespace DevExpress.XtraEditors.Repository
             For Each pd As PropertyDescriptor In GetFieldProperties()
                 Columns.Add(New LookUpColumnInfo(pd.Name, pd.DisplayName))
             Next
+        End Sub
+        ''' <summary>Widens each column to its longest text (caption or value) in the data source.</summary>
+        Public Sub BestFit()
+            If Columns.Count = 0 Then PopulateColumns()
+            Dim rows = GetRows()
+            For Each c In Columns
+                Dim n = If(c.Caption, "").Length
+                For Each r In rows
+                    n = Math.Max(n, c.FormatValue(GetRowFieldValue(r, c.FieldName)).Length)
+                Next
+                c.Width = Math.Min(400, n * 7 + 10)
+            Next
+            OnPropertiesChanged()
         End Sub
         Public Sub ForceInitialize()
             OnPropertiesChanged()

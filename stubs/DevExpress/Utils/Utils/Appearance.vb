@@ -214,6 +214,36 @@ Namespace DevExpress.Utils
             If Options.UseForeColor AndAlso Not mForeColor.IsEmpty Then c.ForeColor = mForeColor
             If Options.UseBackColor AndAlso Not mBackColor.IsEmpty Then c.BackColor = mBackColor
         End Sub
+
+        ''' <summary>Draws a text in a rectangle with this appearance's font, colour and text options.</summary>
+        Public Sub DrawString(cache As DevExpress.Utils.Drawing.GraphicsCache, text As String, bounds As Rectangle)
+            DrawString(cache, text, bounds, GetForeColor(SystemColors.ControlText))
+        End Sub
+        Public Sub DrawString(cache As DevExpress.Utils.Drawing.GraphicsCache, text As String, bounds As Rectangle, foreColor As Color)
+            TextRenderer.DrawText(cache.Graphics, text, GetFont(Control.DefaultFont), bounds, foreColor, TextOptions.GetTextFormatFlags())
+        End Sub
+        Public Sub DrawString(cache As DevExpress.Utils.Drawing.GraphicsCache, text As String, bounds As Rectangle, brush As Brush)
+            Dim sb = TryCast(brush, SolidBrush)
+            If sb IsNot Nothing Then
+                DrawString(cache, text, bounds, sb.Color)
+            Else
+                Using sf As New StringFormat()
+                    sf.Alignment = If(TextOptions.HAlignment = HorzAlignment.Center, StringAlignment.Center, If(TextOptions.HAlignment = HorzAlignment.Far, StringAlignment.Far, StringAlignment.Near))
+                    sf.LineAlignment = If(TextOptions.VAlignment = VertAlignment.Top, StringAlignment.Near, If(TextOptions.VAlignment = VertAlignment.Bottom, StringAlignment.Far, StringAlignment.Center))
+                    cache.Graphics.DrawString(text, GetFont(Control.DefaultFont), brush, bounds, sf)
+                End Using
+            End If
+        End Sub
+
+        ''' <summary>Fills a rectangle with the back colour (a gradient to BackColor2 when that is set).</summary>
+        Public Sub FillRectangle(cache As DevExpress.Utils.Drawing.GraphicsCache, bounds As Rectangle)
+            If mBackColor.IsEmpty Then Return
+            If mBackColor2.IsEmpty Then
+                cache.Graphics.FillRectangle(cache.GetSolidBrush(mBackColor), bounds)
+            Else
+                cache.Graphics.FillRectangle(cache.GetGradientBrush(bounds, mBackColor, mBackColor2, GradientMode), bounds)
+            End If
+        End Sub
     End Class
 
     Public Class SerializableAppearanceObject

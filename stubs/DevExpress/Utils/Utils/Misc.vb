@@ -6,7 +6,7 @@ Namespace DevExpress.Utils
 
     Public Enum ToolTipAnchor
         [Default] = 0
-        Object = 1
+        [Object] = 1
         Cursor = 2
     End Enum
 

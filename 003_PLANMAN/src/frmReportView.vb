@@ -1,0 +1,31 @@
+''' <summary>
+''' Shows a named report of a DataTable in the preview window. The titles are the strings given, or
+''' else the table's Tieu_de1, Tieu_de2 and Tieu_de3 columns; the other columns are the report's columns.
+''' </summary>
+Public Class frmReportView
+    Public Overloads Function ShowDialog(ByVal reportName As String, ByVal dt As DataTable,
+                                         Optional ByVal title1 As String = "", Optional ByVal title2 As String = "",
+                                         Optional ByVal title3 As String = "", Optional ByVal param1 As Object = Nothing,
+                                         Optional ByVal title4 As String = "", Optional ByVal param2 As Object = Nothing,
+                                         Optional ByVal title5 As String = "", Optional ByVal param3 As Object = Nothing,
+                                         Optional ByVal param4 As Object = Nothing) As DialogResult
+        Dim report As rptExcel = CreateReport(reportName, dt, {title1, title2, title3, title4, title5})
+        Return report.ShowPreviewDialog()
+    End Function
+
+    Public Shared Function CreateReport(ByVal reportName As String, ByVal dt As DataTable, ByVal titles As String()) As rptExcel
+        Dim data As DataTable = dt.Copy()
+        Dim tableTitles As New List(Of String)
+        For Each name As String In {"Tieu_de1", "Tieu_de2", "Tieu_de3"}
+            If data.Columns.Contains(name) Then
+                If data.Rows.Count > 0 Then tableTitles.Add(data.Rows(0)(name).ToString())
+                data.Columns.Remove(name)
+            End If
+        Next
+        Dim given As String() = titles.Where(Function(t) Not String.IsNullOrEmpty(t)).ToArray()
+        Dim report As New rptExcel(data, data.Columns.Cast(Of DataColumn).Select(Function(c) c.Caption).ToList(),
+                                   Printing.PaperKind.A4, data.Columns.Count > 8, True, If(given.Length > 0, given, tableTitles.ToArray()))
+        report.DisplayName = reportName
+        Return report
+    End Function
+End Class

@@ -1,0 +1,81 @@
+Imports ESS.Objects
+
+Namespace ESS.Bussines
+    ' Searches over the yearly-plan timetable (PLAN_Sukiens sk, its week t, class l, subject m, lecturer gv, room p).
+    ' The screens hand in the WHERE text built from their own filters (aliases as above).
+    Public Class TimKiemThongKeTKB_BLL
+        Inherits KeHoachTuan_BLL
+
+        Private Const Src As String = "FROM PLAN_Sukiens sk JOIN PLAN_KeHoachTuan t ON t.ID_kh_tuan = sk.ID_kh_tuan JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon " &
+            "JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = sk.ID_cb LEFT JOIN dmPhongHoc p ON p.ID_phong = sk.ID_phong "
+
+        Private Shared Function Busy(where As String) As DataTable
+            Return ESSConnect.Connect.SelectTable("SELECT sk.ID, t.Tuan_thu, sk.Thu, sk.Tiet, sk.So_tiet, sk.Ca_hoc, l.ID_lop, l.Ten_lop, m.Ky_hieu, m.Ten_mon, gv.ID_cb, gv.Ho_ten, p.ID_phong, p.So_phong " &
+                                                  Src & "WHERE " & where & " ORDER BY t.Tuan_thu, sk.Thu, sk.Tiet")
+        End Function
+
+        Public Function TimKiemLopDangHoc(where As String) As DataTable
+            Return Busy(where)
+        End Function
+
+        Public Function TimKiemGiaoVienDangDay(where As String) As DataTable
+            Return Busy(where)
+        End Function
+
+        Public Function TimKiemPhongDangHoc(where As String) As DataTable
+            Return Busy(where)
+        End Function
+
+        ' Classes matching dk_lop that have no session matching dk_tkb.
+        Public Function TimKiemLopRoi(dk_tkb As String, dk_lop As String) As DataTable
+            Return ESSConnect.Connect.SelectTable("SELECT l.ID_lop, l.Ten_lop, l.Khoa_hoc, l.So_sv FROM STU_Lop l WHERE ISNULL(l.Ra_truong,0) = 0 AND " & dk_lop &
+                " AND NOT EXISTS (SELECT 1 " & Src.Replace("JOIN STU_Lop l ON l.ID_lop = km.ID_lop", "JOIN STU_Lop l2 ON l2.ID_lop = km.ID_lop") & "WHERE km.ID_lop = l.ID_lop AND " & dk_tkb & ") ORDER BY l.Ten_lop")
+        End Function
+
+        Public Function TimKiemGiaoVienRoi(dk_tkb As String, dk_gv As String) As DataTable
+            Return ESSConnect.Connect.SelectTable("SELECT gv.ID_cb, gv.Ma_cb, gv.Ho_ten, m.Bo_mon FROM PLAN_GiaoVien gv LEFT JOIN dmBoMon m ON m.ID_bm = gv.ID_bm WHERE ISNULL(gv.Active,1) = 1 AND " & dk_gv &
+                " AND NOT EXISTS (SELECT 1 FROM PLAN_Sukiens sk JOIN PLAN_KeHoachTuan t ON t.ID_kh_tuan = sk.ID_kh_tuan WHERE sk.ID_cb = gv.ID_cb AND " & dk_tkb & ") ORDER BY gv.Ho_ten")
+        End Function
+
+        Public Function TimKiemPhongRoi(dk_tkb As String, dk_pho As String) As DataTable
+            Return ESSConnect.Connect.SelectTable("SELECT p.ID_phong, p.So_phong, p.Suc_chua, p.ID_nha FROM dmPhongHoc p WHERE " & dk_pho &
+                " AND NOT EXISTS (SELECT 1 FROM PLAN_Sukiens sk JOIN PLAN_KeHoachTuan t ON t.ID_kh_tuan = sk.ID_kh_tuan WHERE sk.ID_phong = p.ID_phong AND " & dk_tkb & ") ORDER BY p.So_phong")
+        End Function
+    End Class
+
+    ' Merged classes (PLAN_LopGhep, PLAN_LopGhepChiTiet; PLAN_KeHoachMon.ID_lop_ghep).
+    Public Class LopGhep_BLL
+        Public Shared Function Insert_LopGhep(o As LopGhep) As Integer
+            Return N(S("INSERT INTO PLAN_LopGhep (Ten_lop_ghep, ID_phong, ID_cb, So_sv, So_tiet_tuan, Tu_tuan, Den_tuan, Ca_hoc) VALUES (@t, @p, @c, @s, @st, @tu, @den, @ca); SELECT SCOPE_IDENTITY()",
+                       P("@t", o.Ten_lop_ghep), P("@p", o.ID_phong), P("@c", o.ID_cb), P("@s", o.So_sv), P("@st", o.So_tiet_tuan), P("@tu", o.Tu_tuan), P("@den", o.Den_tuan), P("@ca", o.Ca_hoc)))
+        End Function
+
+        Public Shared Sub Insert_LopGhepChiTiet(o As LopGhepChiTiet)
+            X("INSERT INTO PLAN_LopGhepChiTiet (ID_lop_ghep, ID_kh_mon) VALUES (@g, @k)", P("@g", o.ID_lop_ghep), P("@k", o.ID_kh_mon))
+        End Sub
+
+        Public Shared Sub Update_LopGhep_KeHoachMon(ID_kh_mon As Integer, ID_lop_ghep As Integer)
+            X("UPDATE PLAN_KeHoachMon SET ID_lop_ghep = @g WHERE ID_kh_mon = @k", P("@g", If(ID_lop_ghep > 0, CType(ID_lop_ghep, Object), DBNull.Value)), P("@k", ID_kh_mon))
+        End Sub
+
+        ' Saves a merged class with its members: added when isNew, else the one of the same name is replaced.
+        Public Function Luu_LopGhep(isNew As Boolean, o As LopGhep) As Integer
+            Dim id As Integer = 0
+            If Not isNew Then id = N(S("SELECT ID_lop_ghep FROM PLAN_LopGhep WHERE Ten_lop_ghep = @t", P("@t", o.Ten_lop_ghep)))
+            If id = 0 Then
+                id = Insert_LopGhep(o)
+            Else
+                X("UPDATE PLAN_LopGhep SET ID_phong = @p, ID_cb = @c, So_sv = @s, So_tiet_tuan = @st, Tu_tuan = @tu, Den_tuan = @den, Ca_hoc = @ca WHERE ID_lop_ghep = @id",
+                  P("@p", o.ID_phong), P("@c", o.ID_cb), P("@s", o.So_sv), P("@st", o.So_tiet_tuan), P("@tu", o.Tu_tuan), P("@den", o.Den_tuan), P("@ca", o.Ca_hoc), P("@id", id))
+                X("UPDATE PLAN_KeHoachMon SET ID_lop_ghep = NULL WHERE ID_lop_ghep = @id", P("@id", id))
+                X("DELETE FROM PLAN_LopGhepChiTiet WHERE ID_lop_ghep = @id", P("@id", id))
+            End If
+            For Each ct As LopGhepChiTiet In o.LopGhepChiTiet
+                ct.ID_lop_ghep = id
+                Insert_LopGhepChiTiet(ct)
+                Update_LopGhep_KeHoachMon(ct.ID_kh_mon, id)
+            Next
+            Return id
+        End Function
+    End Class
+End Namespace
