@@ -1025,7 +1025,7 @@ GO
 
 CREATE PROCEDURE dbo.TCT_MARK_TochucThi_TC_Insert @Hoc_ky INT = NULL, @Nam_hoc NVARCHAR(20) = NULL, @ID_he INT = NULL, @ID_khoa INT = NULL, @ID_mon INT = NULL,
     @Lan_thi INT = NULL, @Dot_thi INT = NULL, @Ngay_thi DATETIME = NULL, @Tu_tiet INT = NULL, @So_tiet INT = NULL, @Ky_dang_ky INT = NULL,
-    @ID_lop_tcs NVARCHAR(MAX) = NULL, @Hinh_thuc_thi NVARCHAR(200) = NULL, @Ten_lops NVARCHAR(MAX) = NULL, @Ten_lop_hps NVARCHAR(MAX) = NULL,
+    @ID_lop_tcs NVARCHAR(MAX) = NULL, @Hinh_thuc_thi INT = NULL, @Ten_lops NVARCHAR(MAX) = NULL, @Ten_lop_hps NVARCHAR(MAX) = NULL,
     @Khoa_hocs NVARCHAR(MAX) = NULL, @ID_dot_thi INT = NULL, @ID_thanh_phan_thi INT = NULL
 AS
 BEGIN
@@ -1040,7 +1040,7 @@ GO
 CREATE PROCEDURE dbo.TKB_MARK_TochucThi_TC_Insert @Hoc_ky INT = NULL, @Nam_hoc NVARCHAR(20) = NULL, @ID_he INT = NULL, @ID_khoa INT = NULL, @ID_mon INT = NULL,
     @Lan_thi INT = NULL, @Dot_thi INT = NULL, @Ngay_thi DATETIME = NULL, @Ca_thi INT = NULL, @Nhom_tiet INT = NULL, @Gio_thi NVARCHAR(50) = NULL,
     @Ky_dang_ky INT = NULL, @Locked BIT = 0, @ID_mon_tc INT = NULL, @ID_lop_tcs NVARCHAR(MAX) = NULL, @Buoi_so INT = NULL, @So_phong_thi INT = NULL,
-    @Hinh_thuc_thi NVARCHAR(200) = NULL, @So_sinh_vien INT = NULL, @Tien_to_tui NVARCHAR(50) = NULL, @Can_bo_lap_phach NVARCHAR(200) = NULL,
+    @Hinh_thuc_thi INT = NULL, @So_sinh_vien INT = NULL, @Tien_to_tui NVARCHAR(50) = NULL, @Can_bo_lap_phach NVARCHAR(200) = NULL,
     @Ngay_dong_tui DATETIME = NULL, @Ngay_gia_han_nhap_diem DATETIME = NULL, @ID_thi INT = NULL, @Ghi_chu NVARCHAR(500) = NULL, @ID_dot_thi INT = NULL
 AS
 BEGIN
@@ -1057,7 +1057,7 @@ GO
 CREATE PROCEDURE dbo.TKB_MARK_TochucThi_TC_Update @ID_thi INT, @Hoc_ky INT = NULL, @Nam_hoc NVARCHAR(20) = NULL, @ID_he INT = NULL, @ID_khoa INT = NULL, @ID_mon INT = NULL,
     @Lan_thi INT = NULL, @Dot_thi INT = NULL, @Ngay_thi DATETIME = NULL, @Ca_thi INT = NULL, @Nhom_tiet INT = NULL, @Gio_thi NVARCHAR(50) = NULL,
     @Ky_dang_ky INT = NULL, @Locked BIT = 0, @ID_mon_tc INT = NULL, @ID_lop_tcs NVARCHAR(MAX) = NULL, @Buoi_so INT = NULL, @So_phong_thi INT = NULL,
-    @Hinh_thuc_thi NVARCHAR(200) = NULL, @So_sinh_vien INT = NULL, @Tien_to_tui NVARCHAR(50) = NULL, @Can_bo_lap_phach NVARCHAR(200) = NULL,
+    @Hinh_thuc_thi INT = NULL, @So_sinh_vien INT = NULL, @Tien_to_tui NVARCHAR(50) = NULL, @Can_bo_lap_phach NVARCHAR(200) = NULL,
     @Ngay_dong_tui DATETIME = NULL, @Ngay_gia_han_nhap_diem DATETIME = NULL, @Ghi_chu NVARCHAR(500) = NULL
 AS
 BEGIN

@@ -65,3 +65,33 @@ INSERT INTO dbo.Plan_TableAutoGenerator (TableName, HocKyTSql, NamHocTSql, NamHo
     (N'PLAN_SukiensTinChi_TC', N'SELECT DISTINCT Hoc_ky FROM dbo.PLAN_HocKyDangKy_TC ORDER BY Hoc_ky', N'SELECT DISTINCT CONVERT(INT, LEFT(Nam_hoc, 4)) AS Nam FROM dbo.PLAN_HocKyDangKy_TC', 1),
     (N'STU_DanhSachLopTinChi', N'SELECT DISTINCT Hoc_ky FROM dbo.PLAN_HocKyDangKy_TC ORDER BY Hoc_ky', N'SELECT DISTINCT CONVERT(INT, LEFT(Nam_hoc, 4)) AS Nam FROM dbo.PLAN_HocKyDangKy_TC', 1)
 GO
+
+-- Parameters of the automatic timetabling (ThongKes.MapThamSo reads them by Ten_tham_so; lorlaVia_ThamSoKhacs edits them).
+INSERT INTO dbo.ML_ThamSoKhacs (Ten_tham_so, Mo_ta, Kieu_du_lieu, Toan_tu, Gia_tri, isActive) VALUES
+    (N'isXepGiaoVien', N'Xếp giảng viên', N'bool', N'=', 1, 1),
+    (N'isXepPhongHoc', N'Xếp phòng học', N'bool', N'=', 1, 1),
+    (N'BuoiToiThieuTuan', N'Số buổi tối thiểu một tuần', N'int', N'>=', 1, 1),
+    (N'BuoiToiDaTuan', N'Số buổi tối đa một tuần', N'int', N'<=', 3, 1),
+    (N'SoTietNghiToiThieuGiuaCacBuoiGiaoVien', N'Số tiết nghỉ tối thiểu giữa các buổi của giảng viên', N'int', N'>=', 0, 0),
+    (N'SoTietNghiToiDaGiuaCacBuoiGiaoVien', N'Số tiết nghỉ tối đa giữa các buổi của giảng viên', N'int', N'<=', 5, 0),
+    (N'SoTietDayToiDaMotBuoiGiaoVien', N'Số tiết dạy tối đa một buổi của giảng viên', N'int', N'<=', 5, 1),
+    (N'SoNgayCachToiThieuCungMon', N'Số ngày cách tối thiểu giữa hai buổi cùng môn', N'int', N'>=', 1, 1),
+    (N'SoNgayCachToiDaGiuaCungMon', N'Số ngày cách tối đa giữa hai buổi cùng môn', N'int', N'<=', 4, 0),
+    (N'SoMonToiThieuHocTrongNgay', N'Số môn tối thiểu học trong ngày', N'int', N'>=', 1, 0),
+    (N'SoLanDoiPhongToiDaMotBuoiCuaGiaoVien', N'Số lần đổi phòng tối đa một buổi của giảng viên', N'int', N'<=', 1, 0),
+    (N'isXepThu7', N'Xếp lịch thứ Bảy', N'bool', N'=', 1, 1),
+    (N'isXepChuNhat', N'Xếp lịch Chủ nhật', N'bool', N'=', 0, 0),
+    (N'isXepBuoiToi', N'Xếp lịch buổi tối', N'bool', N'=', 0, 0),
+    (N'SoTietHocToiDaTrongNgay', N'Số tiết học tối đa trong ngày', N'int', N'<=', 10, 1),
+    (N'SoTietHocToiDaMonTrongNgay', N'Số tiết tối đa của một môn trong ngày', N'int', N'<=', 5, 1),
+    (N'KiemTraSucChuaTheoSiSo', N'Kiểm tra sức chứa phòng theo sĩ số', N'bool', N'=', 1, 1),
+    (N'KiemTraSucChuaTheoSoSvMax', N'Kiểm tra sức chứa phòng theo số sinh viên tối đa', N'bool', N'=', 0, 0)
+GO
+
+-- Checks that rate a generated timetable (mdlGenTuDong.TinhDoThichNghi; lorlaVia_ThietLapThamSoDanhGiaThichNghi edits them).
+INSERT INTO dbo.Plan_ThamSoDanhGiaThichNghi (Ten_tham_so, Mo_ta, Kieu_du_lieu, Toan_tu, Gia_tri, isActive) VALUES
+    (N'isTrungGiaoVien', N'Trùng lịch giảng viên', N'bool', N'=', 1, 1),
+    (N'isTrungPhong', N'Trùng phòng học', N'bool', N'=', 1, 1),
+    (N'isTrungPhamVi', N'Trùng lịch lớp (phạm vi)', N'bool', N'=', 1, 1),
+    (N'isSucChuaPhong', N'Vượt sức chứa phòng', N'bool', N'=', 1, 1)
+GO

@@ -81,6 +81,8 @@ CREATE OR REPLACE FUNCTION datediff(text, timestamp, timestamp) RETURNS int LANG
     ELSE $3::date - $2::date END $f$;
 CREATE OR REPLACE FUNCTION datediff(text, time, time) RETURNS int LANGUAGE sql IMMUTABLE AS
   $f$ SELECT datediff($1, '2000-01-01'::date + $2, '2000-01-01'::date + $3) $f$;
+CREATE OR REPLACE FUNCTION datediff(text, text, text) RETURNS int LANGUAGE sql IMMUTABLE AS
+  $f$ SELECT datediff($1, $2::timestamp, $3::timestamp) $f$;
 CREATE OR REPLACE FUNCTION datepart(text, timestamp) RETURNS int LANGUAGE sql IMMUTABLE AS $f$
   SELECT CASE tsql_part($1)
     WHEN 'year' THEN extract(year FROM $2)::int WHEN 'quarter' THEN extract(quarter FROM $2)::int
@@ -94,6 +96,13 @@ CREATE OR REPLACE FUNCTION datename(text, timestamp) RETURNS text LANGUAGE sql I
   SELECT CASE tsql_part($1) WHEN 'month' THEN trim(to_char($2, 'Month')) WHEN 'weekday' THEN trim(to_char($2, 'Day'))
     ELSE datepart($1, $2)::text END $f$;
 
+CREATE OR REPLACE FUNCTION datediff(text, timestamp, text) RETURNS int LANGUAGE sql IMMUTABLE AS
+  $f$ SELECT datediff($1, $2, $3::timestamp) $f$;
+CREATE OR REPLACE FUNCTION datediff(text, text, timestamp) RETURNS int LANGUAGE sql IMMUTABLE AS
+  $f$ SELECT datediff($1, $2::timestamp, $3) $f$;
+CREATE OR REPLACE FUNCTION dateadd(text, double precision, text) RETURNS timestamp LANGUAGE sql IMMUTABLE AS
+  $f$ SELECT dateadd($1, $2, $3::timestamp) $f$;
+CREATE OR REPLACE FUNCTION datepart(text, text) RETURNS int LANGUAGE sql IMMUTABLE AS $f$ SELECT datepart($1, $2::timestamp) $f$;
 -- CONVERT(type, x, style)
 CREATE OR REPLACE FUNCTION tsql_style(int) RETURNS text LANGUAGE sql IMMUTABLE AS $f$
   SELECT CASE $1 WHEN 1 THEN 'MM/DD/YY' WHEN 101 THEN 'MM/DD/YYYY' WHEN 3 THEN 'DD/MM/YY' WHEN 103 THEN 'DD/MM/YYYY'
@@ -187,4 +196,4 @@ CREATE OR REPLACE VIEW tsql_sys_tables AS
   SELECT coalesce(n.name, c.relname)::text COLLATE ci AS name, c.oid::int AS object_id, 'U'::text AS type
   FROM pg_class c JOIN pg_namespace s ON s.oid = c.relnamespace LEFT JOIN sqlserver_names n ON n.lname = c.relname
   WHERE s.nspname = 'public' AND c.relkind = 'r' AND c.relname NOT LIKE 'sqlserver\_%';
-CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 3 $f$;
+CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 5 $f$;

@@ -13,7 +13,7 @@ Namespace SqlServerStandIn
     ''' <summary>Creates the helper functions once per database and process; keeps the column-name spellings.</summary>
     Public Module PgSetup
         Private ReadOnly _done As New HashSet(Of String)
-        Private Const HelpersVersion = 3
+        Private Const HelpersVersion = 5
         ''' <summary>lower-case name -> spelling of the schema (CREATE TABLE texts).</summary>
         Public ReadOnly Names As New Dictionary(Of String, String)
 
@@ -98,6 +98,7 @@ Namespace SqlServerStandIn
 
         Public Sub New(pg As NpgsqlConnection)
             _pg = pg
+            SetRowCount(0)
         End Sub
 
         Friend ReadOnly Property ConnectionForNames As NpgsqlConnection
@@ -569,10 +570,6 @@ Namespace SqlServerStandIn
                 Catch ex As PostgresException
                     Throw New SqlServerException(ex.MessageText & If(ex.Detail IsNot Nothing, " (" & ex.Detail & ")", "") & " -- PostgreSQL text: " & sql, ex)
                 End Try
-                ' columns named "" get the SQL Server default names; keep them unnamed
-                For Each col As DataColumn In dt.Columns
-                    If col.ColumnName.StartsWith("Column") AndAlso col.ExtendedProperties.Count = 0 Then Continue For
-                Next
                 Return dt
             End Using
         End Function
@@ -811,6 +808,7 @@ Namespace SqlServerStandIn
             Dim saved = _vars, savedTv = New Dictionary(Of String, String)(_rw.TableVars, StringComparer.OrdinalIgnoreCase)
             _vars = New Dictionary(Of String, VarInfo)(StringComparer.OrdinalIgnoreCase)
             _returnValue = Nothing
+            SetRowCount(0)
             Try
                 For idx = 0 To proc.Item1.Count - 1
                     Dim p = proc.Item1(idx)

@@ -433,7 +433,7 @@ Namespace SqlServerStandIn
                             Else
                                 limit = New List(Of Tok) From {nextTok} : i += 2
                             End If
-                            If i < b AndAlso t(i).Is_("PERCENT") Then i += 1
+                            If i < b AndAlso t(i).Is_("PERCENT") Then i += 1 : limit = Nothing
                             If i + 1 < b AndAlso t(i).Is_("WITH") AndAlso t(i + 1).Is_("TIES") Then i += 2
                             Continue While
                         End If
@@ -491,11 +491,45 @@ Namespace SqlServerStandIn
                 o.Add(k) : i += 1
             End While
             If pendingOnTrue Then o.Add(W("ON")) : o.Add(W("TRUE"))
+            FixCaseTypes(o)
             If limit IsNot Nothing Then
                 o.Add(R("LIMIT")) : o.AddRange(limit)
             End If
             Return o
         End Function
+
+
+        ''' <summary>CASE mixing string literals with other values: T-SQL converts to the number type where PostgreSQL
+        ''' fails on the literal ('' -> integer); the other branches are given as text instead.</summary>
+        Private Shared Sub FixCaseTypes(o As List(Of Tok))
+            For s = o.Count - 1 To 0 Step -1
+                If Not o(s).Is_("CASE") Then Continue For
+                Dim branches As New List(Of Tuple(Of Integer, Integer))
+                Dim d = 0, nest = 0, start = -1, e = -1
+                For j = s + 1 To o.Count - 1
+                    Dim k = o(j)
+                    If k.Kind = TokKind.Op AndAlso k.Text = "(" Then d += 1
+                    If k.Kind = TokKind.Op AndAlso k.Text = ")" Then d -= 1
+                    If d < 0 Then Exit For
+                    If d > 0 Then Continue For
+                    If k.Is_("CASE") Then nest += 1 : Continue For
+                    If k.Is_("END") AndAlso nest > 0 Then nest -= 1 : Continue For
+                    If nest > 0 Then Continue For
+                    If k.Is_("WHEN", "ELSE", "END") AndAlso start >= 0 Then branches.Add(Tuple.Create(start, j)) : start = -1
+                    If k.Is_("THEN", "ELSE") Then start = j + 1
+                    If k.Is_("END") Then e = j : Exit For
+                Next
+                If e < 0 OrElse branches.Count < 2 Then Continue For
+                Dim isStr = Function(b As Tuple(Of Integer, Integer)) b.Item2 - b.Item1 = 1 AndAlso o(b.Item1).Kind = TokKind.Str
+                Dim isNull = Function(b As Tuple(Of Integer, Integer)) b.Item2 - b.Item1 = 1 AndAlso o(b.Item1).Is_("NULL")
+                If Not branches.Any(isStr) OrElse branches.All(Function(b) isStr(b) OrElse isNull(b)) Then Continue For
+                For Each b In branches.AsEnumerable().Reverse()
+                    If isStr(b) OrElse isNull(b) Then Continue For
+                    o.Insert(b.Item2, R(")")) : o.Insert(b.Item2 + 1, R("::")) : o.Insert(b.Item2 + 2, W("text"))
+                    o.Insert(b.Item1, R("("))
+                Next
+            Next
+        End Sub
 
         ''' <summary>SELECT list FROM ... [ORDER BY] FOR XML PATH('') -> SELECT string_agg(v, '') FROM (SELECT list AS v FROM ...) q</summary>
         Private Function ForXml(t As List(Of Tok), a As Integer, fx As Integer) As List(Of Tok)

@@ -37,7 +37,6 @@ Namespace C1.Win.C1FlexGrid
             AddHandler _hs.ValueChanged, Sub() Invalidate()
             AddHandler _vs.ValueChanged, Sub() Invalidate()
             Controls.Add(_hs) : Controls.Add(_vs)
-            MergedRanges = New CellRangeCollection() With {.Grid = Me}
             BackColor = SystemColors.Window
             _row = If(_rows.Count > _rows.Fixed, _rows.Fixed, -1)
             _col = If(_cols.Count > _cols.Fixed, _cols.Fixed, -1)
@@ -67,9 +66,6 @@ Namespace C1.Win.C1FlexGrid
         Public Property AutoSearch As AutoSearchEnum
         Public Property SelectionMode As SelectionModeEnum
         Public Property BorderStyle As Util.BaseControls.BorderStyleEnum = Util.BaseControls.BorderStyleEnum.Fixed3D
-        Public Property ExtendLastCol As Boolean
-        Public Property HighLight As Integer = 1
-        Public ReadOnly Property MergedRanges As CellRangeCollection
 
         ''' <summary>Columns as "count,fixed,frozen,min,max,default,..." (the designer's short form).</summary>
         Public Property ColumnInfo As String
@@ -136,15 +132,6 @@ Namespace C1.Win.C1FlexGrid
             LayoutChanged()
         End Sub
 
-        Public Property Redraw As Boolean
-            Get
-                Return _updating = 0
-            End Get
-            Set(value As Boolean)
-                _updating = If(value, 0, 1)
-                If value Then LayoutChanged()
-            End Set
-        End Property
 #End Region
 
 #Region "Cells"
@@ -231,8 +218,6 @@ Namespace C1.Win.C1FlexGrid
         Public Function GetDataDisplay(row As Integer, col As Integer) As String
             Dim v = GetData(row, col)
             If v Is Nothing Then Return ""
-            Dim fmt = If(_cols(col).Format, "")
-            If fmt <> "" AndAlso TypeOf v Is IFormattable Then Return DirectCast(v, IFormattable).ToString(fmt, Nothing)
             Return v.ToString()
         End Function
 
@@ -288,45 +273,6 @@ Namespace C1.Win.C1FlexGrid
             Return If(GetCellStyle(row, col), If(_rows(row).StyleOrNothing, If(If(fixedCell, Nothing, _cols(col).StyleOrNothing), If(fixedCell, _styles.Fixed, _styles.Normal))))
         End Function
 
-        Friend Function ClipOf(rg As CellRange) As String
-            Dim sb As New Text.StringBuilder()
-            For r = rg.TopRow To rg.BottomRow
-                If r > rg.TopRow Then sb.Append(vbCrLf)
-                For c = rg.LeftCol To rg.RightCol
-                    If c > rg.LeftCol Then sb.Append(vbTab)
-                    sb.Append(GetDataDisplay(r, c))
-                Next
-            Next
-            Return sb.ToString()
-        End Function
-
-        Public Property Clip As String
-            Get
-                Return ClipOf(Selection)
-            End Get
-            Set(value As String)
-                Selection.Clip = value
-            End Set
-        End Property
-
-        ''' <summary>Finds the first row at or after a row whose cell in a column shows a text.</summary>
-        Public Function FindRow(text As String, rowStart As Integer, col As Integer, caseSensitive As Boolean, fullMatch As Boolean, wrap As Boolean) As Integer
-            Dim cmp = If(caseSensitive, StringComparison.Ordinal, StringComparison.OrdinalIgnoreCase)
-            For r = Math.Max(0, rowStart) To _rows.Count - 1
-                Dim t = GetDataDisplay(r, col)
-                If If(fullMatch, String.Equals(t, text, cmp), t.StartsWith(text, cmp)) Then Return r
-            Next
-            If wrap Then Return FindRow(text, 0, col, caseSensitive, fullMatch, False)
-            Return -1
-        End Function
-
-        Public Sub Clear()
-            For Each r In _rows
-                r.Data.Clear() : r.CellStyles.Clear() : r.Images.Clear()
-            Next
-            MergedRanges.Clear()
-            Invalidate()
-        End Sub
 #End Region
 
 #Region "Binding"
@@ -369,8 +315,6 @@ Namespace C1.Win.C1FlexGrid
                 LayoutChanged()
             End Set
         End Property
-
-        Public Property DataMember As String
 
         Private Sub OnViewChanged(sender As Object, e As ListChangedEventArgs)
             If _view Is Nothing Then Return
@@ -439,9 +383,6 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
-        Public Event SelChange As EventHandler
-        Public Event AfterRowColChange As EventHandler
-
         Public Sub [Select](row As Integer, col As Integer)
             [Select](row, col, row, col, True)
         End Sub
@@ -457,13 +398,10 @@ Namespace C1.Win.C1FlexGrid
         Public Sub [Select](row As Integer, col As Integer, rowSel As Integer, colSel As Integer, show As Boolean)
             Dim oneCell = SelectionMode = SelectionModeEnum.Cell
             If oneCell Then rowSel = row : colSel = col
-            Dim moved = row <> _row OrElse col <> _col
             _row = Clamp(row, _rows.Count) : _col = Clamp(col, _cols.Count)
             _rowSel = Clamp(rowSel, _rows.Count) : _colSel = Clamp(colSel, _cols.Count)
             If show Then ShowCell(_rowSel, _colSel)
             Invalidate()
-            RaiseEvent SelChange(Me, EventArgs.Empty)
-            If moved Then RaiseEvent AfterRowColChange(Me, EventArgs.Empty)
         End Sub
 
         Private Shared Function Clamp(v As Integer, count As Integer) As Integer
@@ -565,34 +503,6 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Public Property TopRow As Integer
-            Get
-                Dim p = RowPositions()
-                For r = _rows.Fixed To _rows.Count - 1
-                    If p(r + 1) - FixedHeight > _vs.Value Then Return r
-                Next
-                Return -1
-            End Get
-            Set(value As Integer)
-                If value < _rows.Fixed OrElse value >= _rows.Count Then Return
-                _vs.Value = Math.Min(_vs.Maximum, RowPositions()(value) - RowPositions()(_rows.Fixed))
-            End Set
-        End Property
-
-        Public Property LeftCol As Integer
-            Get
-                Dim p = ColPositions()
-                For c = _cols.Fixed To _cols.Count - 1
-                    If p(c + 1) - FixedWidth > _hs.Value Then Return c
-                Next
-                Return -1
-            End Get
-            Set(value As Integer)
-                If value < _cols.Fixed OrElse value >= _cols.Count Then Return
-                _hs.Value = Math.Min(_hs.Maximum, ColPositions()(value) - ColPositions()(_cols.Fixed))
-            End Set
-        End Property
-
         Private Function RowTop(r As Integer) As Integer
             Dim p = RowPositions()
             Dim frozen = Math.Min(_rows.Fixed + _rows.Frozen, _rows.Count)
@@ -609,10 +519,6 @@ Namespace C1.Win.C1FlexGrid
         Public Function GetCellRect(row As Integer, col As Integer, show As Boolean) As Rectangle
             If show Then ShowCell(row, col)
             Return New Rectangle(ColLeft(col), RowTop(row), _cols(col).WidthDisplay, _rows(row).HeightDisplay)
-        End Function
-
-        Public Function GetCellRect(row As Integer, col As Integer) As Rectangle
-            Return GetCellRect(row, col, True)
         End Function
 
         Public Sub ShowCell(row As Integer, col As Integer)
@@ -670,14 +576,14 @@ Namespace C1.Win.C1FlexGrid
                     t = HitTestTypeEnum.Cell
                 End If
             End If
-            Return New HitTestInfo(r, c, t, New Point(x, y))
+            Return New HitTestInfo(r, c, t)
         End Function
 
-        Public Function HitTest(pt As Point) As HitTestInfo
+        Private Function HitTest(pt As Point) As HitTestInfo
             Return HitTest(pt.X, pt.Y)
         End Function
 
-        Public Function HitTest() As HitTestInfo
+        Private Function HitTest() As HitTestInfo
             Return HitTest(PointToClient(MousePosition))
         End Function
 #End Region
@@ -703,9 +609,6 @@ Namespace C1.Win.C1FlexGrid
 
         ''' <summary>The block of cells shown as one with the given cell.</summary>
         Public Function GetMergedRange(row As Integer, col As Integer) As CellRange
-            For Each m In MergedRanges
-                If m.Contains(row, col) Then Return GetCellRange(m.TopRow, m.LeftCol, m.BottomRow, m.RightCol)
-            Next
             If AllowMerging = AllowMergingEnum.Spill AndAlso GetDataDisplay(row, col) <> "" Then
                 Dim e = col
                 While e + 1 < _cols.Count AndAlso GetData(row, e + 1) Is Nothing
@@ -744,8 +647,6 @@ Namespace C1.Win.C1FlexGrid
 #End Region
 
 #Region "Drawing"
-        Public Event OwnerDrawCell As OwnerDrawCellEventHandler
-
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             Dim g = e.Graphics
             g.Clear(_styles.EmptyArea.BackColor)
@@ -802,14 +703,8 @@ Namespace C1.Win.C1FlexGrid
         Private Sub DrawCell(g As Graphics, r As Integer, c As Integer, rc As Rectangle, sel As CellRange)
             Dim style = GetStyleDisplay(r, c)
             Dim isFixed = r < _rows.Fixed OrElse c < _cols.Fixed
-            Dim selected = Not isFixed AndAlso HighLight <> 0 AndAlso sel.Contains(r, c) AndAlso Not (r = _row AndAlso c = _col AndAlso sel.IsSingleCell AndAlso Not Focused)
+            Dim selected = Not isFixed AndAlso sel.Contains(r, c) AndAlso Not (r = _row AndAlso c = _col AndAlso sel.IsSingleCell AndAlso Not Focused)
             If selected Then style = _styles.Highlight.Over(style)
-            If DrawMode = DrawModeEnum.OwnerDraw Then
-                Dim ev As New OwnerDrawCellEventArgs(g, r, c, rc, style, GetDataDisplay(r, c), GetCellImage(r, c))
-                RaiseEvent OwnerDrawCell(Me, ev)
-                If ev.Handled Then Return
-                style = ev.Style
-            End If
             Using b As New SolidBrush(style.BackColor)
                 g.FillRectangle(b, rc)
             End Using
@@ -1062,23 +957,11 @@ Namespace C1.Win.C1FlexGrid
             If StartEditing(_row, _col, e.KeyChar.ToString()) Then e.Handled = True
         End Sub
 
-        Public Event StartEdit As RowColEventHandler
-        Public Event AfterEdit As RowColEventHandler
-
-        Public ReadOnly Property Editor As Control
-            Get
-                Return _editor
-            End Get
-        End Property
-
         ''' <summary>Opens a text box over an editable cell; Enter keeps the text, Escape drops it.</summary>
-        Public Function StartEditing(row As Integer, col As Integer, Optional firstText As String = Nothing) As Boolean
+        Private Function StartEditing(row As Integer, col As Integer, Optional firstText As String = Nothing) As Boolean
             If Not AllowEditing OrElse row < _rows.Fixed OrElse col < _cols.Fixed OrElse row >= _rows.Count OrElse col >= _cols.Count Then Return False
             If Not _cols(col).AllowEditing OrElse Not _rows(row).AllowEditing Then Return False
             FinishEditing(True)
-            Dim ev As New RowColEventArgs(row, col)
-            RaiseEvent StartEdit(Me, ev)
-            If ev.Cancel Then Return False
             _editRow = row : _editCol = col
             Dim m = GetMergedRange(row, col)
             Dim rc = GetCellRect(m.TopRow, m.LeftCol, True)
@@ -1096,89 +979,23 @@ Namespace C1.Win.C1FlexGrid
             Return True
         End Function
 
-        Public Function FinishEditing(keep As Boolean) As Boolean
+        Private Function FinishEditing(keep As Boolean) As Boolean
             If _editor Is Nothing Then Return True
             Dim ed = _editor
             _editor = Nothing
-            If keep Then
-                SetData(_editRow, _editCol, ed.Text)
-                RaiseEvent AfterEdit(Me, New RowColEventArgs(_editRow, _editCol))
-            End If
+            If keep Then SetData(_editRow, _editCol, ed.Text)
             Controls.Remove(ed)
             ed.Dispose()
             Focus()
             Return True
         End Function
 
-        Public Sub FinishEditing()
-            FinishEditing(True)
-        End Sub
 #End Region
-
-        ''' <summary>Sizes columns to their widest shown text.</summary>
-        Public Sub AutoSizeCols()
-            Using g = CreateGraphics()
-                For c = 0 To _cols.Count - 1
-                    Dim w = 20
-                    For r = 0 To _rows.Count - 1
-                        Dim t = GetDataDisplay(r, c)
-                        If t <> "" Then w = Math.Max(w, TextRenderer.MeasureText(g, t, GetStyleDisplay(r, c).Font).Width + 6)
-                    Next
-                    _cols(c).Width = w
-                Next
-            End Using
-        End Sub
-
-        Public Sub AutoSizeRows()
-            Using g = CreateGraphics()
-                For r = 0 To _rows.Count - 1
-                    Dim h = _rows.DefaultSize
-                    For c = 0 To _cols.Count - 1
-                        Dim t = GetDataDisplay(r, c)
-                        If t = "" Then Continue For
-                        Dim st = GetStyleDisplay(r, c)
-                        Dim flags = If(st.WordWrap, TextFormatFlags.WordBreak, TextFormatFlags.SingleLine)
-                        h = Math.Max(h, TextRenderer.MeasureText(g, t, st.Font, New Size(_cols(c).WidthDisplay - 4, 0), flags).Height + 4)
-                    Next
-                    _rows(r).Height = h
-                Next
-            End Using
-        End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
             If disposing AndAlso _view IsNot Nothing Then RemoveHandler _view.ListChanged, AddressOf OnViewChanged
             MyBase.Dispose(disposing)
         End Sub
     End Class
-
-    Public Class RowColEventArgs
-        Inherits EventArgs
-        Public Sub New(row As Integer, col As Integer)
-            Me.Row = row
-            Me.Col = col
-        End Sub
-        Public ReadOnly Property Row As Integer
-        Public ReadOnly Property Col As Integer
-        Public Property Cancel As Boolean
-    End Class
-
-    Public Delegate Sub RowColEventHandler(sender As Object, e As RowColEventArgs)
-
-    Public Class OwnerDrawCellEventArgs
-        Inherits EventArgs
-        Friend Sub New(g As Graphics, row As Integer, col As Integer, bounds As Rectangle, style As CellStyle, text As String, image As Image)
-            Graphics = g : Me.Row = row : Me.Col = col : Me.Bounds = bounds : Me.Style = style : Me.Text = text : Me.Image = image
-        End Sub
-        Public ReadOnly Property Graphics As Graphics
-        Public ReadOnly Property Row As Integer
-        Public ReadOnly Property Col As Integer
-        Public ReadOnly Property Bounds As Rectangle
-        Public Property Style As CellStyle
-        Public Property Text As String
-        Public Property Image As Image
-        Public Property Handled As Boolean
-    End Class
-
-    Public Delegate Sub OwnerDrawCellEventHandler(sender As Object, e As OwnerDrawCellEventArgs)
 
 End Namespace

@@ -61,9 +61,6 @@ Namespace C1.Win.C1FlexGrid
         Private _align As TextAlignEnum?
         Private _imgAlign As ImageAlignEnum?
         Private _wrap As Boolean?
-        Private _format As String
-        Private _dataType As Type
-        Private _margins As Padding?
 
         Friend Sub New(name As String, baseStyle As CellStyle)
             Me.Name = name
@@ -124,36 +121,11 @@ Namespace C1.Win.C1FlexGrid
                 _wrap = value
             End Set
         End Property
-        Public Property Format As String
-            Get
-                Return If(_format, If(BaseStyle Is Nothing, "", BaseStyle.Format))
-            End Get
-            Set(value As String)
-                _format = value
-            End Set
-        End Property
-        Public Property DataType As Type
-            Get
-                Return If(_dataType, If(BaseStyle Is Nothing, Nothing, BaseStyle.DataType))
-            End Get
-            Set(value As Type)
-                _dataType = value
-            End Set
-        End Property
-        Public Property Margins As Padding
-            Get
-                Return If(_margins, If(BaseStyle Is Nothing, New Padding(1), BaseStyle.Margins))
-            End Get
-            Set(value As Padding)
-                _margins = value
-            End Set
-        End Property
-
         ''' <summary>A new style holding this one's own settings laid over another's (used to show a cell).</summary>
         Friend Function Over(lower As CellStyle) As CellStyle
             Dim s As New CellStyle(Name, lower)
             s._back = _back : s._fore = _fore : s._font = _font : s._align = _align : s._imgAlign = _imgAlign
-            s._wrap = _wrap : s._format = _format : s._dataType = _dataType : s._margins = _margins
+            s._wrap = _wrap
             s.Border.CopyFrom(Border)
             Return s
         End Function
@@ -172,7 +144,6 @@ Namespace C1.Win.C1FlexGrid
                         Case "textalign" : TextAlign = CType([Enum].Parse(GetType(TextAlignEnum), value, True), TextAlignEnum)
                         Case "imagealign" : ImageAlign = CType([Enum].Parse(GetType(ImageAlignEnum), value, True), ImageAlignEnum)
                         Case "wordwrap" : WordWrap = Boolean.Parse(value)
-                        Case "format" : Format = value
                         Case "border"
                             Dim bits = value.Split(","c)
                             Border.Style = CType([Enum].Parse(GetType(BorderStyleEnum), bits(0).Trim(), True), BorderStyleEnum)
@@ -196,10 +167,7 @@ Namespace C1.Win.C1FlexGrid
     End Class
 
     Public Class CellStyleCollection
-        Implements IEnumerable(Of CellStyle)
-
         Private ReadOnly _styles As New Dictionary(Of String, CellStyle)(StringComparer.OrdinalIgnoreCase)
-        Private ReadOnly _order As New List(Of CellStyle)
 
         Public Sub New()
             Dim n = AddStyle("Normal", Nothing)
@@ -210,9 +178,6 @@ Namespace C1.Win.C1FlexGrid
             Dim h = AddStyle("Highlight", n)
             h.BackColor = SystemColors.Highlight
             h.ForeColor = SystemColors.HighlightText
-            AddStyle("Focus", n)
-            AddStyle("Alternate", n)
-            AddStyle("Frozen", n)
             AddStyle("EmptyArea", n).BackColor = SystemColors.AppWorkspace
         End Sub
 
@@ -235,7 +200,6 @@ Namespace C1.Win.C1FlexGrid
         Private Function AddStyle(name As String, baseStyle As CellStyle) As CellStyle
             Dim s As New CellStyle(name, baseStyle)
             _styles(name) = s
-            _order.Add(s)
             Return s
         End Function
 
@@ -249,22 +213,12 @@ Namespace C1.Win.C1FlexGrid
                 Return _styles("Fixed")
             End Get
         End Property
-        Public ReadOnly Property Highlight As CellStyle
+        Friend ReadOnly Property Highlight As CellStyle
             Get
                 Return _styles("Highlight")
             End Get
         End Property
-        Public ReadOnly Property Focus As CellStyle
-            Get
-                Return _styles("Focus")
-            End Get
-        End Property
-        Public ReadOnly Property Alternate As CellStyle
-            Get
-                Return _styles("Alternate")
-            End Get
-        End Property
-        Public ReadOnly Property EmptyArea As CellStyle
+        Friend ReadOnly Property EmptyArea As CellStyle
             Get
                 Return _styles("EmptyArea")
             End Get
@@ -277,22 +231,6 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(index As Integer) As CellStyle
-            Get
-                Return _order(index)
-            End Get
-        End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _order.Count
-            End Get
-        End Property
-
-        Public Function Contains(name As String) As Boolean
-            Return _styles.ContainsKey(name)
-        End Function
-
         ''' <summary>Adds a style made from Normal; a name already there gives back that style.</summary>
         Public Function Add(name As String) As CellStyle
             Return Add(name, Normal)
@@ -304,21 +242,6 @@ Namespace C1.Win.C1FlexGrid
             Return AddStyle(name, If(basedOn, Normal))
         End Function
 
-        Public Sub Remove(name As String)
-            Dim s As CellStyle = Nothing
-            If _styles.TryGetValue(name, s) Then
-                _styles.Remove(name)
-                _order.Remove(s)
-            End If
-        End Sub
-
-        Public Function GetEnumerator() As IEnumerator(Of CellStyle) Implements IEnumerable(Of CellStyle).GetEnumerator
-            Return _order.GetEnumerator()
-        End Function
-
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _order.GetEnumerator()
-        End Function
     End Class
 
 End Namespace

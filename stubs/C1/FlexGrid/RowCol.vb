@@ -1,8 +1,6 @@
 ' Stands in for C1.Win.C1FlexGrid's Row, Column, RowCollection, ColumnCollection, CellRange and HitTestInfo:
 ' the rows and columns of a flex grid (fixed header rows/cols, sizes, captions, names, alignment, merging
 ' flags, visibility) and rectangular blocks of cells that the program fills and styles (GetCellRange(...).Data).
-Imports System.Collections.ObjectModel
-
 Namespace C1.Win.C1FlexGrid
 
     Public MustInherit Class RowCol
@@ -17,10 +15,7 @@ Namespace C1.Win.C1FlexGrid
                 Return _index
             End Get
         End Property
-        Public Property UserData As Object
         Public Property AllowEditing As Boolean = True
-        Public Property AllowResizing As Boolean = True
-        Public Property Format As String
         Public Property DataType As Type
 
         Public Property Visible As Boolean
@@ -69,12 +64,6 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Public ReadOnly Property IsNew As Boolean
-            Get
-                Return Grid Is Nothing
-            End Get
-        End Property
-
         Friend Sub Changed()
             If Grid IsNot Nothing Then Grid.LayoutChanged()
         End Sub
@@ -111,30 +100,6 @@ Namespace C1.Win.C1FlexGrid
             Set(value As Object)
                 Grid(_index, col) = value
             End Set
-        End Property
-        Default Public Property Item(colName As String) As Object
-            Get
-                Return Grid(_index, colName)
-            End Get
-            Set(value As Object)
-                Grid(_index, colName) = value
-            End Set
-        End Property
-
-        Public Property Caption As String
-            Get
-                Return If(Grid Is Nothing OrElse Grid.Cols.Fixed = 0, "", CStr(If(Grid(_index, 0), "")))
-            End Get
-            Set(value As String)
-                If Grid IsNot Nothing AndAlso Grid.Cols.Fixed > 0 Then Grid(_index, 0) = value
-            End Set
-        End Property
-
-        ''' <summary>The DataRowView behind this row when the grid is bound.</summary>
-        Public ReadOnly Property DataSource As Object
-            Get
-                Return If(Grid Is Nothing, Nothing, Grid.BoundRow(_index))
-            End Get
         End Property
     End Class
 
@@ -280,13 +245,6 @@ Namespace C1.Win.C1FlexGrid
             Return it
         End Function
 
-        Public Sub InsertRange(index As Integer, count As Integer)
-            For i = 1 To count
-                Items.Insert(index, NewItem())
-            Next
-            Renumber()
-        End Sub
-
         Public Sub Remove(index As Integer)
             Items(index)._index = -1
             Items.RemoveAt(index)
@@ -299,26 +257,11 @@ Namespace C1.Win.C1FlexGrid
             Renumber()
         End Sub
 
-        Public Sub RemoveRange(index As Integer, count As Integer)
-            For i = index To index + count - 1
-                Items(i)._index = -1
-            Next
-            Items.RemoveRange(index, count)
-            Renumber()
-        End Sub
-
         Public Sub Clear()
             For Each it In Items
                 it._index = -1
             Next
             Items.Clear()
-            Renumber()
-        End Sub
-
-        Public Sub Move(oldIndex As Integer, newIndex As Integer)
-            Dim it = Items(oldIndex)
-            Items.RemoveAt(oldIndex)
-            Items.Insert(newIndex, it)
             Renumber()
         End Sub
 
@@ -384,9 +327,6 @@ Namespace C1.Win.C1FlexGrid
             Return -1
         End Function
 
-        Public Function Contains(name As String) As Boolean
-            Return IndexOf(name) >= 0
-        End Function
     End Class
 
     ''' <summary>A block of cells (r1,c1)-(r2,c2) of a grid; setting Data or Style sets every cell in it.</summary>
@@ -423,18 +363,12 @@ Namespace C1.Win.C1FlexGrid
                 Return Math.Max(c1, c2)
             End Get
         End Property
-        Public ReadOnly Property IsSingleCell As Boolean
+        Friend ReadOnly Property IsSingleCell As Boolean
             Get
                 Return r1 = r2 AndAlso c1 = c2
             End Get
         End Property
-        Public ReadOnly Property IsValid As Boolean
-            Get
-                Return _grid IsNot Nothing AndAlso TopRow >= 0 AndAlso LeftCol >= 0 AndAlso BottomRow < _grid.Rows.Count AndAlso RightCol < _grid.Cols.Count
-            End Get
-        End Property
-
-        Public Function Contains(row As Integer, col As Integer) As Boolean
+        Friend Function Contains(row As Integer, col As Integer) As Boolean
             Return row >= TopRow AndAlso row <= BottomRow AndAlso col >= LeftCol AndAlso col <= RightCol
         End Function
 
@@ -456,36 +390,6 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Public ReadOnly Property DataDisplay As String
-            Get
-                Return _grid.GetDataDisplay(TopRow, LeftCol)
-            End Get
-        End Property
-
-        Public Property Clip As String
-            Get
-                Return _grid.ClipOf(Me)
-            End Get
-            Set(value As String)
-                Dim lines = value.Replace(vbCrLf, vbLf).Split(ControlChars.Lf)
-                For i = 0 To Math.Min(lines.Length, BottomRow - TopRow + 1) - 1
-                    Dim cells = lines(i).Split(ControlChars.Tab)
-                    For j = 0 To Math.Min(cells.Length, RightCol - LeftCol + 1) - 1
-                        _grid.SetData(TopRow + i, LeftCol + j, cells(j))
-                    Next
-                Next
-            End Set
-        End Property
-
-        Public Property Style As CellStyle
-            Get
-                Return _grid.GetCellStyle(TopRow, LeftCol)
-            End Get
-            Set(value As CellStyle)
-                ForEachCell(Sub(r, c) _grid.SetCellStyle(r, c, value))
-            End Set
-        End Property
-
         ''' <summary>The style object the top-left cell is shown with (its own, else its row's or column's, else
         ''' Fixed or Normal); a change to it shows on every cell that uses it.</summary>
         Public ReadOnly Property StyleDisplay As CellStyle
@@ -494,76 +398,17 @@ Namespace C1.Win.C1FlexGrid
             End Get
         End Property
 
-        ''' <summary>A style of the cells' own (made on first use) so that changes touch only this range.</summary>
-        Public ReadOnly Property StyleNew As CellStyle
-            Get
-                Dim s = _grid.GetCellStyle(TopRow, LeftCol)
-                If s Is Nothing OrElse s.Name <> "" Then
-                    s = If(s Is Nothing, New CellStyle("", _grid.Styles.Normal), New CellStyle("", s))
-                    Style = s
-                End If
-                Return s
-            End Get
-        End Property
-
-        Public Property Image As Image
-            Get
-                Return _grid.GetCellImage(TopRow, LeftCol)
-            End Get
-            Set(value As Image)
-                ForEachCell(Sub(r, c) _grid.SetCellImage(r, c, value))
-            End Set
-        End Property
-
-        Public Property UserData As Object
-
-        Public Sub Clear()
-            ForEachCell(Sub(r, c)
-                            _grid.SetData(r, c, Nothing)
-                            _grid.SetCellStyle(r, c, CType(Nothing, CellStyle))
-                        End Sub)
-        End Sub
-
-        Public Sub Normalize()
-            Dim t = TopRow, b = BottomRow, l = LeftCol, rr = RightCol
-            r1 = t : r2 = b : c1 = l : c2 = rr
-        End Sub
-    End Class
-
-    Public Class CellRangeCollection
-        Inherits Collection(Of CellRange)
-        Friend Grid As C1FlexGrid
-        Public Overloads Function Add(range As CellRange) As Integer
-            MyBase.Add(range)
-            If Grid IsNot Nothing Then Grid.Invalidate()
-            Return Count - 1
-        End Function
-        Public Overloads Function Add(r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer) As Integer
-            Return Add(Grid.GetCellRange(r1, c1, r2, c2))
-        End Function
     End Class
 
     Public Class HitTestInfo
-        Friend Sub New(row As Integer, col As Integer, type As HitTestTypeEnum, pt As Point)
+        Friend Sub New(row As Integer, col As Integer, type As HitTestTypeEnum)
             Me.Row = row
             Me.Column = col
             Me.Type = type
-            Me.Point = pt
         End Sub
         Public ReadOnly Property Row As Integer
         Public ReadOnly Property Column As Integer
         Public ReadOnly Property Type As HitTestTypeEnum
-        Public ReadOnly Property Point As Point
-        Public ReadOnly Property X As Integer
-            Get
-                Return Point.X
-            End Get
-        End Property
-        Public ReadOnly Property Y As Integer
-            Get
-                Return Point.Y
-            End Get
-        End Property
     End Class
 
 End Namespace

@@ -97,8 +97,6 @@ Namespace DevExpress.XtraBars
         Public Property UseWholeRow As Boolean
         Public Property DrawDragBorder As Boolean = True
         Public Property AllowQuickCustomization As Boolean = True
-        Public Property MultiLine As Boolean
-        Public Property DrawSizeGrip As Boolean
     End Class
 
     ''' <summary>The looks of a bar's links in their states (only Normal's font is applied to the ToolStrip).</summary>
@@ -127,21 +125,9 @@ Namespace DevExpress.XtraBars
         Public Property DockRow As Integer
         Public Property DockCol As Integer
         Public Property CanDockStyle As BarCanDockStyle = BarCanDockStyle.All
-        Public Property OffsetValue As Integer
         Public ReadOnly Property OptionsBar As New BarOptions()
         Public ReadOnly Property BarAppearance As New BarAppearances()
         Public ReadOnly Property LinksPersistInfo As LinksInfo
-
-        Public ReadOnly Property ItemLinks As IList(Of BarItemLink)
-            Get
-                Return LinksPersistInfo.Select(Function(l) l.MakeLink()).ToList()
-            End Get
-        End Property
-
-        Public Sub AddItem(item As BarItem)
-            LinksPersistInfo.Add(New LinkPersistInfo(item))
-            If _strip IsNot Nothing Then Attach()
-        End Sub
 
         Public Property Visible As Boolean
             Get
@@ -183,7 +169,7 @@ Namespace DevExpress.XtraBars
                 it.Dispose()
             Next
             _strip.Items.Clear()
-            PopupMenu.FillItems(LinksPersistInfo, _strip.Items, False)
+            PopupMenu.FillItems(LinksPersistInfo, _strip.Items, Manager, False)
             _strip.Visible = _visible
             If _strip.Parent IsNot dock Then
                 dock.Controls.Add(_strip)

@@ -225,36 +225,7 @@ Namespace DevExpress.XtraBars
 
     Public Class BarButtonItem
         Inherits BarItem
-        Public Sub New()
-        End Sub
-        Public Sub New(manager As BarManager, caption As String)
-            Me.Caption = caption
-            If manager IsNot Nothing Then manager.Items.Add(Me)
-        End Sub
-        Public Property ButtonStyle As BarButtonStyle
-        Public Property DropDownControl As PopupMenu
-
-        Protected Overrides Function MakeView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
-            If DropDownControl IsNot Nothing AndAlso Not inMenu Then
-                Dim b As New ToolStripSplitButton()
-                AddHandler b.ButtonClick, Sub() OnClick(link)
-                AddHandler b.DropDownOpening, Sub()
-                                                  b.DropDownItems.Clear()
-                                                  DropDownControl.FillMenu(b.DropDownItems)
-                                              End Sub
-                b.DropDownItems.Add(New ToolStripSeparator())
-                Return b
-            End If
-            Return MyBase.MakeView(link, inMenu)
-        End Function
     End Class
-
-    Public Enum BarButtonStyle
-        [Default]
-        Check
-        DropDown
-        CheckDropDown
-    End Enum
 
     ''' <summary>A check item: a click flips Checked, then raises CheckedChanged and ItemClick.</summary>
     Public Class BarCheckItem
@@ -316,17 +287,6 @@ Namespace DevExpress.XtraBars
             LinksPersistInfo = New LinksInfo()
         End Sub
         Public ReadOnly Property LinksPersistInfo As LinksInfo
-        Public Property MenuCaption As String
-
-        Public ReadOnly Property ItemLinks As IList(Of BarItemLink)
-            Get
-                Return LinksPersistInfo.Select(Function(l) l.MakeLink()).ToList()
-            End Get
-        End Property
-
-        Public Sub AddItem(item As BarItem)
-            LinksPersistInfo.Add(New LinkPersistInfo(item))
-        End Sub
 
         Protected Overrides Function MakeView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
             Dim v As ToolStripDropDownItem
@@ -336,7 +296,7 @@ Namespace DevExpress.XtraBars
                                old.Dispose()
                            Next
                            v.DropDownItems.Clear()
-                           PopupMenu.FillItems(LinksPersistInfo, v.DropDownItems)
+                           PopupMenu.FillItems(LinksPersistInfo, v.DropDownItems, Manager)
                        End Sub
             fill()
             AddHandler v.DropDownOpening, Sub() fill()
@@ -350,32 +310,9 @@ Namespace DevExpress.XtraBars
         Inherits BarSubItem
     End Class
 
-    ''' <summary>A list of strings shown as a submenu; a click sets ItemIndex and raises ListItemClick.</summary>
+    ''' <summary>A list item; the program gives it no strings, so it is an empty submenu.</summary>
     Public Class BarListItem
-        Inherits BarItem
-        Public ReadOnly Property Strings As New List(Of String)
-        Public Property ItemIndex As Integer = -1
-        Public Event ListItemClick As EventHandler
-
-        Protected Overrides Function MakeView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
-            Dim v As ToolStripDropDownItem
-            If inMenu Then v = New ToolStripMenuItem() Else v = New ToolStripDropDownButton()
-            AddHandler v.DropDownOpening, Sub()
-                                              v.DropDownItems.Clear()
-                                              For i = 0 To Strings.Count - 1
-                                                  Dim k = i
-                                                  Dim mi As New ToolStripMenuItem(Strings(i)) With {.Checked = (i = ItemIndex)}
-                                                  AddHandler mi.Click, Sub()
-                                                                           ItemIndex = k
-                                                                           RaiseEvent ListItemClick(Me, EventArgs.Empty)
-                                                                           OnClick(link)
-                                                                       End Sub
-                                                  v.DropDownItems.Add(mi)
-                                              Next
-                                          End Sub
-            v.DropDownItems.Add(New ToolStripSeparator())
-            Return v
-        End Function
+        Inherits BarSubItem
     End Class
 
     ''' <summary>A submenu listing the manager's bars; a click shows or hides that bar.</summary>
@@ -399,12 +336,5 @@ Namespace DevExpress.XtraBars
         End Function
     End Class
 
-    ''' <summary>A caption that does nothing when clicked.</summary>
-    Public Class BarStaticItem
-        Inherits BarItem
-        Protected Overrides Function MakeView(link As BarItemLink, inMenu As Boolean) As ToolStripItem
-            Return New ToolStripLabel()
-        End Function
-    End Class
 
 End Namespace

@@ -38,8 +38,6 @@ Namespace DevExpress.XtraBars
         Public Property Images As Object
         Public Property DockWindowTabFont As Font
         Public Property StatusBar As Bar
-        Public Property MainMenu As Bar
-        Public Property AllowCustomization As Boolean = True
 
         ''' <summary>Raised after an item's own ItemClick for every item that this manager holds.</summary>
         Public Event ItemClick As ItemClickEventHandler

@@ -9,7 +9,6 @@ Namespace DevExpress.XtraCharts
     Public Enum ViewType
         Line
         Bar
-        Point
     End Enum
 
     Public Enum ScaleType
@@ -77,10 +76,6 @@ Namespace DevExpress.XtraCharts
         Inherits SeriesViewBase
     End Class
 
-    Public Class PointSeriesView
-        Inherits SeriesViewBase
-    End Class
-
     Public Class SeriesPoint
         Public Sub New(argument As Object, values As Double())
             Me.Argument = If(argument, "").ToString()
@@ -115,7 +110,6 @@ Namespace DevExpress.XtraCharts
             Me.Name = name
             Select Case type
                 Case ViewType.Bar : View = New BarSeriesView()
-                Case ViewType.Point : View = New PointSeriesView()
                 Case Else : View = New LineSeriesView()
             End Select
         End Sub

@@ -16,7 +16,6 @@ Namespace DevExpress.XtraBars.Navigation
 
     Public Class NavigationPageProperties
         Public Property ShowMode As ItemShowMode
-        Public Property AppearanceCaption As Object
     End Class
 
     Public Class NavigationPageBase
@@ -42,15 +41,6 @@ Namespace DevExpress.XtraBars.Navigation
             End Set
         End Property
 
-        Public Property PageText As String
-            Get
-                Return Caption
-            End Get
-            Set(value As String)
-                Caption = value
-            End Set
-        End Property
-
         Public Property PageVisible As Boolean
             Get
                 Return _pageVisible
@@ -61,8 +51,6 @@ Namespace DevExpress.XtraBars.Navigation
             End Set
         End Property
 
-        Public Property Image As Image
-        Public ReadOnly Property Properties As New NavigationPageProperties()
 
         Private Sub OwnerChanged()
             Dim p = TryCast(Parent, TabPane)
@@ -71,10 +59,6 @@ Namespace DevExpress.XtraBars.Navigation
     End Class
 
     Public Class TabNavigationPage
-        Inherits NavigationPageBase
-    End Class
-
-    Public Class NavigationPage
         Inherits NavigationPageBase
     End Class
 
@@ -131,7 +115,6 @@ Namespace DevExpress.XtraBars.Navigation
 
         Public ReadOnly Property Pages As NavigationPageCollection
         Public Property RegularSize As Size
-        Public Property AllowCollapse As Boolean
         Public ReadOnly Property PageProperties As New NavigationPageProperties()
 
         Public Event SelectedPageChanged As SelectedPageChangedEventHandler

@@ -29,15 +29,7 @@ Namespace DevExpress.XtraBars
 
         Public Property Name As String
         Public Property Manager As BarManager
-        Public Property MenuCaption As String
-        Public Property ShowCaption As Boolean
         Public ReadOnly Property LinksPersistInfo As LinksInfo
-
-        Public ReadOnly Property ItemLinks As IList(Of BarItemLink)
-            Get
-                Return LinksPersistInfo.Select(Function(l) l.MakeLink()).ToList()
-            End Get
-        End Property
 
         Public Event BeforePopup As CancelEventHandler
         Public Event CloseUp As EventHandler
@@ -47,10 +39,6 @@ Namespace DevExpress.XtraBars
                 Return _menu IsNot Nothing AndAlso _menu.Visible
             End Get
         End Property
-
-        Public Sub AddItem(item As BarItem)
-            LinksPersistInfo.Add(New LinkPersistInfo(item))
-        End Sub
 
         Public Sub ShowPopup(pt As Point)
             ShowPopup(Manager, pt)
@@ -86,13 +74,14 @@ Namespace DevExpress.XtraBars
         End Sub
 
         Friend Sub FillMenu(target As ToolStripItemCollection)
-            FillItems(LinksPersistInfo, target)
+            FillItems(LinksPersistInfo, target, Manager)
         End Sub
 
         ''' <summary>Adds a ToolStrip item for each shown link, with a separator before a link that begins a group.</summary>
-        Friend Shared Sub FillItems(links As IEnumerable(Of LinkPersistInfo), target As ToolStripItemCollection, Optional inMenu As Boolean = True)
+        Friend Shared Sub FillItems(links As IEnumerable(Of LinkPersistInfo), target As ToolStripItemCollection, manager As BarManager, Optional inMenu As Boolean = True)
             For Each info In links
                 If info Is Nothing OrElse info.Item Is Nothing Then Continue For
+                If info.Item.Manager Is Nothing Then info.Item.Manager = manager
                 If info.BeginGroup AndAlso target.Count > 0 Then target.Add(New ToolStripSeparator())
                 target.Add(info.Item.CreateView(info.MakeLink(), inMenu))
             Next

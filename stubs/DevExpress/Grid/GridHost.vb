@@ -103,11 +103,41 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
-            MyBase.OnHandleCreated(e)
+            _syncing += 1
+            Try
+                MyBase.OnHandleCreated(e)
+            Finally
+                _syncing -= 1
+            End Try
             If _layoutPending Then
                 _layoutPending = False
                 SyncAll()
+            Else
+                ShowFocus()
             End If
+        End Sub
+
+        Protected Overrides Sub OnBindingContextChanged(e As EventArgs)
+            _syncing += 1
+            Try
+                MyBase.OnBindingContextChanged(e)
+            Finally
+                _syncing -= 1
+            End Try
+            ShowFocus()
+            PushSelection()
+        End Sub
+
+        ' The DataGridView moves its current cell when it is shown; the view's focus stays.
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            _syncing += 1
+            Try
+                MyBase.OnVisibleChanged(e)
+            Finally
+                _syncing -= 1
+            End Try
+            ShowFocus()
+            PushSelection()
         End Sub
 
         Friend Sub SyncAll()
@@ -147,7 +177,7 @@ Namespace DevExpress.XtraGrid
             Dim leftFixed = True
             For Each gc In vis
                 Dim dc As DataGridViewColumn
-                If TypeOf gc.ColumnEdit Is RepositoryItemCheckEdit Then
+                If CheckItem(gc) IsNot Nothing Then
                     dc = New DataGridViewCheckBoxColumn()
                 Else
                     dc = New DataGridViewTextBoxColumn()
@@ -204,13 +234,14 @@ Namespace DevExpress.XtraGrid
 
         Private Function HeaderTextHeight() As Integer
             Dim h = 24
-            Using g = CreateGraphics()
-                For i = 0 To _cols.Count - 1
-                    Dim f = If(Columns(i).HeaderCell.Style.Font, If(ColumnHeadersDefaultCellStyle.Font, Font))
-                    Dim sz = TextRenderer.MeasureText(g, _cols(i).GetCaption(), f, New Size(Math.Max(10, Columns(i).Width - 8), 1000), TextFormatFlags.WordBreak)
-                    h = Math.Max(h, sz.Height + 8)
-                Next
-            End Using
+            For i = 0 To _cols.Count - 1
+                Dim f = If(Columns(i).HeaderCell.Style.Font, If(ColumnHeadersDefaultCellStyle.Font, Font))
+                Dim cap = _cols(i).GetCaption()
+                Dim w = Math.Max(10, Columns(i).Width - 8)
+                If TextRenderer.MeasureText(cap, f).Width <= w AndAlso Not cap.Contains(vbLf) Then Continue For
+                Dim sz = TextRenderer.MeasureText(cap, f, New Size(w, 1000), TextFormatFlags.WordBreak)
+                h = Math.Max(h, sz.Height + 8)
+            Next
             Return Math.Min(h, 90)
         End Function
 
@@ -370,7 +401,7 @@ Namespace DevExpress.XtraGrid
             MyBase.OnCellValueNeeded(e)
             If _view Is Nothing OrElse e.ColumnIndex >= _cols.Count Then Return
             Dim gc = _cols(e.ColumnIndex)
-            Dim chk = TryCast(gc.ColumnEdit, RepositoryItemCheckEdit)
+            Dim chk = CheckItem(gc)
             If e.RowIndex < _offset Then
                 e.Value = If(chk Is Nothing, CObj(gc.FilterText), False)
                 Return
@@ -588,7 +619,7 @@ Namespace DevExpress.XtraGrid
             _view.OnRowClick(New RowClickEventArgs(ga, h))
             _view.OnRowCellClick(New RowCellClickEventArgs(ga, h, gc, _view.GetRowCellValue(h, gc)))
             If e.Button <> MouseButtons.Left OrElse (ModifierKeys And (Keys.Control Or Keys.Shift)) <> Keys.None Then Return
-            If TypeOf gc.ColumnEdit Is RepositoryItemCheckEdit Then
+            If CheckItem(gc) IsNot Nothing Then
                 ToggleCheck(h, gc)
             ElseIf Not _view.OptionsSelection.MultiSelect OrElse (_downHandle = h AndAlso _downColumn Is gc) Then
                 ShowEditorAt(e.RowIndex, e.ColumnIndex, Nothing)
@@ -615,7 +646,7 @@ Namespace DevExpress.XtraGrid
                     Return
                 End If
                 If (e.KeyCode = Keys.F2 OrElse e.KeyCode = Keys.Enter) AndAlso e.Modifiers = Keys.None Then
-                    If TypeOf _cols(cc.ColumnIndex).ColumnEdit Is RepositoryItemCheckEdit Then
+                    If CheckItem(_cols(cc.ColumnIndex)) IsNot Nothing Then
                         If _view.IsDataRow(h) Then ToggleCheck(h, _cols(cc.ColumnIndex))
                     Else
                         ShowEditorAt(cc.RowIndex, cc.ColumnIndex, Nothing)
@@ -623,7 +654,7 @@ Namespace DevExpress.XtraGrid
                     e.Handled = True
                     Return
                 End If
-                If e.KeyCode = Keys.Space AndAlso TypeOf _cols(cc.ColumnIndex).ColumnEdit Is RepositoryItemCheckEdit AndAlso _view.IsDataRow(h) Then
+                If e.KeyCode = Keys.Space AndAlso CheckItem(_cols(cc.ColumnIndex)) IsNot Nothing AndAlso _view.IsDataRow(h) Then
                     ToggleCheck(h, _cols(cc.ColumnIndex))
                     e.Handled = True
                     Return
@@ -682,13 +713,21 @@ Namespace DevExpress.XtraGrid
             End Get
         End Property
 
+        Private ReadOnly _boolItem As New RepositoryItemCheckEdit()
+
+        ''' The check box item of a column: its ColumnEdit, or a default one for a Boolean field.
+        Private Function CheckItem(gc As GridColumn) As RepositoryItemCheckEdit
+            If gc.ColumnEdit IsNot Nothing Then Return TryCast(gc.ColumnEdit, RepositoryItemCheckEdit)
+            Return If(_view IsNot Nothing AndAlso _view.GetColumnType(gc) Is GetType(Boolean), _boolItem, Nothing)
+        End Function
+
         Private Function CanEdit(gc As GridColumn) As Boolean
             Return _view.Editable AndAlso gc.OptionsColumn.AllowEdit AndAlso Not gc.OptionsColumn.ReadOnly AndAlso (gc.ColumnEdit Is Nothing OrElse Not gc.ColumnEdit.ReadOnly)
         End Function
 
         Private Sub ToggleCheck(h As Integer, gc As GridColumn)
             If Not CanEdit(gc) OrElse Not _view.OnShowingEditor() Then Return
-            Dim chk = DirectCast(gc.ColumnEdit, RepositoryItemCheckEdit)
+            Dim chk = CheckItem(gc)
             Dim nv = If(chk.IsChecked(_view.GetRowCellValue(h, gc)), chk.ValueUnchecked, chk.ValueChecked)
             _view.OnCellValueChanging(h, gc, nv)
             Dim res As Object = Nothing
@@ -709,10 +748,10 @@ Namespace DevExpress.XtraGrid
             Dim h = HandleAt(rowIndex)
             Dim item As RepositoryItem
             If filter Then
-                If TypeOf gc.ColumnEdit Is RepositoryItemCheckEdit OrElse Not gc.OptionsFilter.AllowAutoFilter Then Return False
+                If CheckItem(gc) IsNot Nothing OrElse Not gc.OptionsFilter.AllowAutoFilter Then Return False
                 item = New RepositoryItemTextEdit()
             Else
-                If Not _view.IsDataRow(h) OrElse TypeOf gc.ColumnEdit Is RepositoryItemCheckEdit OrElse Not CanEdit(gc) Then Return False
+                If Not _view.IsDataRow(h) OrElse CheckItem(gc) IsNot Nothing OrElse Not CanEdit(gc) Then Return False
                 If Not _view.OnShowingEditor() Then Return False
                 item = _view.OnCustomRowCellEdit(h, gc, gc.ColumnEdit)
                 If item Is Nothing Then
@@ -839,7 +878,7 @@ Namespace DevExpress.XtraGrid
                 Return
             End If
             If e.RowIndex < _offset Then
-                If TypeOf _cols(e.ColumnIndex).ColumnEdit Is RepositoryItemCheckEdit Then
+                If CheckItem(_cols(e.ColumnIndex)) IsNot Nothing Then
                     e.Paint(e.ClipBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border)
                     e.Handled = True
                 End If

@@ -16,8 +16,7 @@ Namespace DevExpress.XtraEditors.Repository
         ''' The view of the drop-down grid.
         Public Property View As GridView
             Get
-                If _view Is Nothing Then PopupView = New GridView()
-                Return TryCast(_view, GridView)
+                Return TryCast(PopupView, GridView)
             End Get
             Set(value As GridView)
                 PopupView = value
@@ -26,7 +25,10 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Property PopupView As ColumnView
             Get
-                If _view Is Nothing Then PopupView = New GridView()
+                If _view Is Nothing Then
+                    _view = New GridView() With {.IsLookUpView = True}
+                    If DataSource IsNot Nothing Then _view.SetDataSource(DataSource, "")
+                End If
                 Return _view
             End Get
             Set(value As ColumnView)

@@ -205,7 +205,7 @@ Namespace DevExpress.XtraPrinting
         ''' <summary>A page drawn on a white bitmap at the given resolution.</summary>
         Public Shared Function RenderPage(page As Page, number As Integer, total As Integer, resolution As Single) As Bitmap
             Dim scale = resolution / page.Dpi
-            Dim bmp As New Bitmap(Math.Max(1, CInt(page.PageSize.Width * scale)), Math.Max(1, CInt(page.PageSize.Height * scale)))
+            Dim bmp As New Bitmap(Math.Max(1, CInt(page.PageSize.Width * scale)), Math.Max(1, CInt(page.PageSize.Height * scale)), Imaging.PixelFormat.Format24bppRgb)
             bmp.SetResolution(resolution, resolution)
             Using g = Graphics.FromImage(bmp)
                 g.Clear(Color.White)

@@ -21,8 +21,14 @@ Namespace DevExpress.XtraReports.UI
                 Dim w = p.PageSize.Width / p.Dpi * 72, h = p.PageSize.Height / p.Dpi * 72
                 Dim imgId As Integer
                 Using bmp = PagePainter.RenderPage(p, nums(0), nums(1), Resolution)
-                    Dim rgb = ToRgb(bmp)
-                    imgId = pdf.AddStream(String.Format("/Type /XObject /Subtype /Image /Width {0} /Height {1} /ColorSpace /DeviceRGB /BitsPerComponent 8", bmp.Width, bmp.Height), rgb)
+                    Dim dict = String.Format("/Type /XObject /Subtype /Image /Width {0} /Height {1} /ColorSpace /DeviceRGB /BitsPerComponent 8", bmp.Width, bmp.Height)
+                    Dim png = PngData(bmp)
+                    If png IsNot Nothing Then
+                        ' The PNG's compressed rows are taken as they are, with the PNG row filters as the predictor.
+                        imgId = pdf.AddStream(dict & String.Format(" /DecodeParms << /Predictor 15 /Colors 3 /BitsPerComponent 8 /Columns {0} >>", bmp.Width), png, False)
+                    Else
+                        imgId = pdf.AddStream(dict, ToRgb(bmp))
+                    End If
                 End Using
                 Dim sb As New StringBuilder()
                 sb.AppendFormat(Globalization.CultureInfo.InvariantCulture, "q {0:0.##} 0 0 {1:0.##} 0 0 cm /Im1 Do Q" & vbLf, w, h)
@@ -72,19 +78,40 @@ Namespace DevExpress.XtraReports.UI
             Return sb.ToString()
         End Function
 
+        ''' <summary>The zlib data (IDAT) of the bitmap saved as an 8-bit RGB PNG; Nothing when the PNG is of another kind.</summary>
+        Private Function PngData(bmp As Bitmap) As Byte()
+            Dim bytes As Byte()
+            Using ms As New MemoryStream()
+                bmp.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
+                bytes = ms.ToArray()
+            End Using
+            Dim idat As New MemoryStream()
+            Dim pos = 8
+            While pos + 8 <= bytes.Length
+                Dim len = (CInt(bytes(pos)) << 24) Or (CInt(bytes(pos + 1)) << 16) Or (CInt(bytes(pos + 2)) << 8) Or bytes(pos + 3)
+                Dim kind = Encoding.ASCII.GetString(bytes, pos + 4, 4)
+                If kind = "IHDR" AndAlso (bytes(pos + 16) <> 8 OrElse bytes(pos + 17) <> 2 OrElse bytes(pos + 20) <> 0) Then Return Nothing
+                If kind = "IDAT" Then idat.Write(bytes, pos + 8, len)
+                pos += 12 + len
+            End While
+            Return If(idat.Length > 0, idat.ToArray(), Nothing)
+        End Function
+
         Private Function ToRgb(bmp As Bitmap) As Byte()
             Dim r As New Rectangle(0, 0, bmp.Width, bmp.Height)
             Dim data = bmp.LockBits(r, System.Drawing.Imaging.ImageLockMode.ReadOnly, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
             Try
-                Dim row(data.Stride - 1) As Byte
-                Dim res(bmp.Width * bmp.Height * 3 - 1) As Byte
+                Dim raw(data.Stride * bmp.Height - 1) As Byte
+                Runtime.InteropServices.Marshal.Copy(data.Scan0, raw, 0, raw.Length)
+                Dim w3 = bmp.Width * 3
+                Dim res(w3 * bmp.Height - 1) As Byte
                 For yy = 0 To bmp.Height - 1
-                    Runtime.InteropServices.Marshal.Copy(data.Scan0 + yy * data.Stride, row, 0, data.Stride)
-                    Dim o = yy * bmp.Width * 3
-                    For xx = 0 To bmp.Width - 1
-                        res(o + xx * 3) = row(xx * 3 + 2)
-                        res(o + xx * 3 + 1) = row(xx * 3 + 1)
-                        res(o + xx * 3 + 2) = row(xx * 3)
+                    Dim src = yy * data.Stride, dst = yy * w3
+                    For xx = 0 To w3 - 3 Step 3
+                        ' Bitmap rows are blue, green, red; PDF wants red, green, blue.
+                        res(dst + xx) = raw(src + xx + 2)
+                        res(dst + xx + 1) = raw(src + xx + 1)
+                        res(dst + xx + 2) = raw(src + xx)
                     Next
                 Next
                 Return res
@@ -119,8 +146,8 @@ Namespace DevExpress.XtraReports.UI
                 Write(id & " 0 obj" & vbLf & body & vbLf & "endobj" & vbLf)
                 Return id
             End Function
-            Public Function AddStream(dict As String, data As Byte()) As Integer
-                Dim z = Zlib(data)
+            Public Function AddStream(dict As String, data As Byte(), Optional compress As Boolean = True) As Integer
+                Dim z = If(compress, Zlib(data), data)
                 offsets.Add(out.Position - start)
                 Dim id = offsets.Count
                 Write(id & " 0 obj" & vbLf & "<< " & dict & " /Filter /FlateDecode /Length " & z.Length & " >>" & vbLf & "stream" & vbLf)
@@ -156,11 +183,19 @@ Namespace DevExpress.XtraReports.UI
                     Using d As New Compression.DeflateStream(ms, Compression.CompressionMode.Compress, True)
                         d.Write(data, 0, data.Length)
                     End Using
+                    ' Adler-32, reducing modulo 65521 once per 5552 bytes.
                     Dim a As UInteger = 1, b As UInteger = 0
-                    For Each x In data
-                        a = (a + x) Mod 65521UI
-                        b = (b + a) Mod 65521UI
-                    Next
+                    Dim i = 0
+                    While i < data.Length
+                        Dim n = Math.Min(5552, data.Length - i)
+                        For j = i To i + n - 1
+                            a += data(j)
+                            b += a
+                        Next
+                        a = a Mod 65521UI
+                        b = b Mod 65521UI
+                        i += n
+                    End While
                     Dim adler = (b << 16) Or a
                     ms.WriteByte(CByte(adler >> 24)) : ms.WriteByte(CByte((adler >> 16) And 255)) : ms.WriteByte(CByte((adler >> 8) And 255)) : ms.WriteByte(CByte(adler And 255))
                     Return ms.ToArray()

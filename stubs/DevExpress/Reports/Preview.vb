@@ -21,7 +21,7 @@ Namespace DevExpress.XtraReports.UI
             canvas.Report = report
             host.Controls.Add(canvas)
             Dim bar As New ToolStrip()
-            bar.Items.Add(loc.GetLocalizedString(PreviewStringId.MenuItem_Print), Nothing, Sub() report.PrintDialog())
+            bar.Items.Add(loc.GetLocalizedString(PreviewStringId.MenuItem_Print), Nothing, Sub() PrintReport())
             bar.Items.Add(loc.GetLocalizedString(PreviewStringId.MenuItem_PdfDocument), Nothing, Sub() Export("pdf"))
             bar.Items.Add(loc.GetLocalizedString(PreviewStringId.MenuItem_XlsxDocument), Nothing, Sub() Export("xlsx"))
             bar.Items.Add(New ToolStripSeparator())
@@ -67,6 +67,14 @@ Namespace DevExpress.XtraReports.UI
 
         Private Sub UpdatePageLabel()
             pageLabel.Text = If(PageCount = 0, "0 / 0", (CurrentPage + 1) & " / " & PageCount)
+        End Sub
+
+        Private Sub PrintReport()
+            Try
+                report.PrintDialog()
+            Catch ex As Exception
+                MessageBox.Show(Me, ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End Try
         End Sub
 
         Private Sub Export(kind As String)

@@ -7,7 +7,6 @@ Imports DevExpress.XtraReports.Parameters
 Namespace DevExpress.XtraReports.UI
     Public Class XtraReport
         Inherits XtraReportBase
-        Implements IDisposable
 
         Private _ps As New PrintingSystem()
         Private _pageW, _pageH As Integer
@@ -137,9 +136,6 @@ Namespace DevExpress.XtraReports.UI
             End If
             documentBuilt = True
         End Sub
-        Public Sub CreateDocument(buildPagesInBackground As Boolean)
-            CreateDocument()
-        End Sub
         Friend Sub EnsureDocument()
             If Not documentBuilt Then CreateDocument()
         End Sub
@@ -155,9 +151,6 @@ Namespace DevExpress.XtraReports.UI
             EnsureDocument()
             Dim f As New ReportPreviewForm(Me)
             f.Show()
-        End Sub
-        Public Sub ShowPreview(lookAndFeel As Object)
-            ShowPreview()
         End Sub
         Public Function ShowPreviewDialog() As DialogResult
             EnsureDocument()
@@ -272,9 +265,6 @@ Namespace DevExpress.XtraReports.UI
             Next
         End Sub
 
-        Protected Overrides Sub Dispose(disposing As Boolean)
-            MyBase.Dispose(disposing)
-        End Sub
     End Class
 
     ''' <summary>Shows, prints or exports a report's document.</summary>

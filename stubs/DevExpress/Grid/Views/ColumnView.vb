@@ -311,6 +311,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             If bl IsNot Nothing Then RemoveHandler bl.ListChanged, AddressOf OnListChanged
             _list = Nothing
             _props = Nothing
+            Dim ds = TryCast(src, DataSet)
+            If ds IsNot Nothing AndAlso String.IsNullOrEmpty(member) Then src = If(ds.Tables.Count > 0, CObj(ds.Tables(0)), Nothing)
             If src IsNot Nothing Then
                 Try
                     _list = TryCast(ListBindingHelper.GetList(src, member), IList)
@@ -395,7 +397,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Function GetColumnType(c As GridColumn) As Type
             If c Is Nothing Then Return GetType(Object)
-            If c.UnboundType <> DevExpress.Data.UnboundColumnType.Bound Then
+            If c.UnboundType <> DevExpress.Data.UnboundColumnType.Bound AndAlso GetProperty(c.FieldName) Is Nothing Then
                 Select Case c.UnboundType
                     Case DevExpress.Data.UnboundColumnType.Integer : Return GetType(Integer)
                     Case DevExpress.Data.UnboundColumnType.Decimal : Return GetType(Decimal)
@@ -749,7 +751,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Function ValueOf(item As Object, listIndex As Integer, c As GridColumn) As Object
             If item Is Nothing OrElse c Is Nothing Then Return Nothing
-            If c.UnboundType <> DevExpress.Data.UnboundColumnType.Bound OrElse GetProperty(c.FieldName) Is Nothing Then
+            If GetProperty(c.FieldName) Is Nothing Then
                 Dim key = UnboundKey(item)
                 Dim d As Dictionary(Of String, Object) = Nothing
                 Dim v As Object = Nothing
@@ -942,7 +944,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Private Sub WriteValue(item As Object, field As String, c As GridColumn, value As Object)
             Dim pd = GetProperty(field)
-            If pd Is Nothing OrElse (c IsNot Nothing AndAlso c.UnboundType <> DevExpress.Data.UnboundColumnType.Bound) Then
+            If pd Is Nothing Then
                 Dim key = UnboundKey(item)
                 If Not _unbound.ContainsKey(key) Then _unbound(key) = New Dictionary(Of String, Object)
                 _unbound(key)(field) = value
@@ -1545,7 +1547,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Get
                 Dim s = ActiveFilterString
                 If String.IsNullOrEmpty(s) Then Return Nothing
-                Return DevExpress.Data.Filtering.CriteriaOperator.Parse(s)
+                Return New DevExpress.Data.Filtering.CriteriaOperator(ToRowFilter(s))
             End Get
             Set(value As DevExpress.Data.Filtering.CriteriaOperator)
                 ActiveFilterString = If(value Is Nothing, "", value.ToString())
@@ -1616,7 +1618,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             r = System.Text.RegularExpressions.Regex.Replace(r, "EndsWith\(\s*(\[[^\]]+\])\s*,\s*'((?:[^']|'')*)'\s*\)", "$1 LIKE '%$2'", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             r = System.Text.RegularExpressions.Regex.Replace(r, "IsNullOrEmpty\(\s*(\[[^\]]+\])\s*\)", "($1 IS NULL OR $1 = '')", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             r = System.Text.RegularExpressions.Regex.Replace(r, "IsNull\(\s*(\[[^\]]+\])\s*\)", "$1 IS NULL", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-            r = System.Text.RegularExpressions.Regex.Replace(r, "(\[[^\]]+\])\s*=\s*'((?:[^']|'')*)'", "Convert($1, 'System.String') = '$2'")
             Return r
         End Function
 

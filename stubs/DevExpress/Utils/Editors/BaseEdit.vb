@@ -332,6 +332,11 @@ Namespace DevExpress.XtraEditors
                 Box.CharacterCasing = p.CharacterCasing
             End If
             Box.ReadOnly = MyBase.Properties.ReadOnly OrElse IsTextReadOnly()
+            Dim ap = MyBase.Properties.Appearance
+            If ap.Options.UseTextOptions Then
+                Box.TextAlign = If(ap.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center, HorizontalAlignment.Center,
+                                   If(ap.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far, HorizontalAlignment.Right, HorizontalAlignment.Left))
+            End If
             MyBase.OnPropertiesChanged()
         End Sub
 
@@ -600,7 +605,7 @@ Namespace DevExpress.XtraEditors
                 btn.SetBounds(x, 0, ButtonWidth(btn), h) : x += btn.Width
             Next
             x = ClientSize.Width
-            For Each btn In mButtonControls.Where(Function(b) Not DirectCast(b.Tag, EditorButton).IsLeft)
+            For Each btn In mButtonControls.Where(Function(b) Not DirectCast(b.Tag, EditorButton).IsLeft).Reverse()
                 Dim w = ButtonWidth(btn)
                 x -= w : btn.SetBounds(x, 0, w, h)
             Next

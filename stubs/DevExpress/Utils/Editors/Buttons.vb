@@ -134,8 +134,8 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
-    ''' <summary>A button that opens its DropDownControl (a popup menu) under it when clicked on its arrow part, or
-    ''' everywhere when it has no Click handler... here: the arrow part is the right 16 pixels.</summary>
+    ''' <summary>A button with an arrow part (its right 16 pixels): a click there (or anywhere when ActAsDropDown) opens the
+    ''' DropDownControl (a popup menu) under the button; elsewhere it is a plain click.</summary>
     Public Class DropDownButton
         Inherits SimpleButton
         Public Property DropDownControl As Object

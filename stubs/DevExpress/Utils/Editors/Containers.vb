@@ -23,8 +23,6 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel(Me)
         Public Property ShowMdiChildCaptionInParentTitle As Boolean
-        Public Property AllowFormSkin As Boolean = True
-        Public Property IconOptions As Object
         Protected Overrides Sub OnLoad(e As EventArgs)
             Appearance.ApplyTo(Me)
             MyBase.OnLoad(e)

@@ -45,10 +45,13 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function GetShownButtons() As List(Of EditorButton)
             Dim l = MyBase.GetShownButtons()
             Dim p = TryCast(MyBase.Properties, RepositoryItemButtonEdit)
-            If p IsNot Nothing AndAlso p.Buttons.Count = 0 Then l.Add(DefaultDropButton)
+            If p IsNot Nothing AndAlso p.Buttons.Count = 0 Then
+                If mDropButton Is Nothing Then mDropButton = New EditorButton(ButtonPredefines.Combo)
+                l.Add(mDropButton)
+            End If
             Return l
         End Function
-        Private ReadOnly DefaultDropButton As New EditorButton(ButtonPredefines.Combo)
+        Private mDropButton As EditorButton
 
         Public ReadOnly Property IsPopupOpen As Boolean
             Get
@@ -85,8 +88,13 @@ Namespace DevExpress.XtraEditors
             p.RaisePopup(Me)
         End Sub
 
+        ''' <summary>The drop-down lost activation: close it unless the editor's own form took it back with the editor focused.</summary>
         Private Sub ClosePopupLater()
-            If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf ClosePopup)) Else ClosePopup()
+            If Not IsHandleCreated Then ClosePopup() : Return
+            BeginInvoke(New MethodInvoker(Sub()
+                                              If Form.ActiveForm Is FindForm() AndAlso ContainsFocus Then Return
+                                              ClosePopup()
+                                          End Sub))
         End Sub
 
         Public Sub ClosePopup()
@@ -184,6 +192,16 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ''' <summary>The shown text; setting it chooses the row whose display field has that text (none: no row).</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                ChooseRow(If(String.IsNullOrEmpty(value), Nothing, LookupProperties.GetDataSourceRowByDisplayValue(value)))
+            End Set
+        End Property
+
         Protected Overrides Sub OnTextTyped(text As String)
             SearchText = text
             If Not IsPopupOpen Then ShowPopup() Else RefreshPopup()
@@ -215,10 +233,18 @@ Namespace DevExpress.XtraEditors
             UpdateDisplay()
         End Sub
 
+        ''' <summary>The row marked in the open drop-down, if any.</summary>
+        Protected Overridable Function GetPopupMarkedRow() As Object
+            Return Nothing
+        End Function
+
         Protected Overrides Sub OnTextCommit()
             If SearchText Is Nothing Then Return
+            Dim marked = If(IsPopupOpen, GetPopupMarkedRow(), Nothing)
             If SearchText = "" Then
                 ChooseRow(Nothing)
+            ElseIf marked IsNot Nothing Then
+                ChooseRow(marked)
             Else
                 Dim fields = {If(LookupProperties.DisplayMember = "", LookupProperties.ValueMember, LookupProperties.DisplayMember)}
                 Dim match = LookupProperties.GetRows().Cast(Of Object)().FirstOrDefault(Function(r) RowFitsSearch(r, fields))
@@ -276,22 +302,26 @@ Namespace DevExpress.XtraEditors
                                        .GridLines = Properties.ShowLines, .BorderStyle = BorderStyle.FixedSingle}
             mList.HeaderStyle = If(Properties.ShowHeader, ColumnHeaderStyle.Nonclickable, ColumnHeaderStyle.None)
             Properties.AppearanceDropDown.ApplyTo(mList)
-            Dim total = 0
-            For Each c In cols
-                Dim w = Math.Max(40, c.Width * If(c.Width < 60, 4, 1))
-                Dim align = If(c.Alignment = DevExpress.Utils.HorzAlignment.Far, HorizontalAlignment.Right, If(c.Alignment = DevExpress.Utils.HorzAlignment.Center, HorizontalAlignment.Center, HorizontalAlignment.Left))
-                mList.Columns.Add(c.Caption, w, align)
-                total += w
-            Next
-            If Properties.PopupWidth > 0 Then total = Properties.PopupWidth
-            ' stretch the columns to the editor's width when the editor is wider
-            If total < Width AndAlso mList.Columns.Count > 0 Then
-                Dim extra = (Width - total) \ mList.Columns.Count
-                For Each ch As ColumnHeader In mList.Columns
-                    ch.Width += extra
+            ' column widths are proportions; BestFitResizePopup measures the texts and widens the drop-down to them
+            Dim widths = cols.Select(Function(c) CDbl(Math.Max(c.Width, 20))).ToArray()
+            Dim total As Integer = Math.Max(Width, Properties.PopupWidth)
+            If Properties.BestFitMode <> BestFitMode.None Then
+                Dim dataRows = Properties.GetRows().Cast(Of Object)().Take(500).ToList()
+                For i = 0 To cols.Count - 1
+                    Dim w = TextRenderer.MeasureText(cols(i).Caption, mList.Font).Width
+                    For Each r In dataRows
+                        w = Math.Max(w, TextRenderer.MeasureText(Properties.GetColumnDisplayText(Me, cols(i), r), mList.Font).Width)
+                    Next
+                    widths(i) = w + 12
                 Next
-                total = Width
+                If Properties.BestFitMode = BestFitMode.BestFitResizePopup Then total = Math.Max(total, CInt(widths.Sum()))
             End If
+            Dim sum = widths.Sum()
+            For i = 0 To cols.Count - 1
+                Dim c = cols(i)
+                Dim align = If(c.Alignment = DevExpress.Utils.HorzAlignment.Far, HorizontalAlignment.Right, If(c.Alignment = DevExpress.Utils.HorzAlignment.Center, HorizontalAlignment.Center, HorizontalAlignment.Left))
+                mList.Columns.Add(c.Caption, CInt(total * widths(i) / sum), align)
+            Next
             FillList()
             AddHandler mList.MouseClick, Sub() PickListRow()
             AddHandler mList.KeyDown, Sub(s, e)
@@ -299,7 +329,7 @@ Namespace DevExpress.XtraEditors
                                       End Sub
             Dim rowH = 18
             Dim rows = Math.Max(1, Math.Min(If(Properties.DropDownRows > 0, Properties.DropDownRows, 7), Math.Max(1, mListRows.Count)))
-            mList.Size = New Size(total + 4 + SystemInformation.VerticalScrollBarWidth, rows * rowH + If(Properties.ShowHeader, 24, 4))
+            mList.Size = New Size(total + If(mListRows.Count > rows, SystemInformation.VerticalScrollBarWidth, 0) + 4, rows * rowH + If(Properties.ShowHeader, 24, 4))
             Return mList
         End Function
 
@@ -319,7 +349,7 @@ Namespace DevExpress.XtraEditors
                 mListRows.Add(r)
                 If SearchText Is Nothing AndAlso current IsNot Nothing AndAlso Object.Equals(r, current) Then it.Selected = True
             Next
-            If mList.SelectedItems.Count = 0 AndAlso mList.Items.Count > 0 AndAlso SearchText IsNot Nothing Then mList.Items(0).Selected = True
+            If mList.SelectedItems.Count = 0 AndAlso mList.Items.Count > 0 AndAlso Not String.IsNullOrEmpty(SearchText) Then mList.Items(0).Selected = True
             If mList.SelectedItems.Count > 0 Then mList.SelectedItems(0).EnsureVisible()
             mList.EndUpdate()
         End Sub
@@ -327,6 +357,10 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub RefreshPopup()
             FillList()
         End Sub
+
+        Protected Overrides Function GetPopupMarkedRow() As Object
+            Return If(mList IsNot Nothing AndAlso mList.SelectedItems.Count > 0, mList.SelectedItems(0).Tag, Nothing)
+        End Function
 
         Private Sub PickListRow()
             If mList Is Nothing OrElse mList.SelectedItems.Count = 0 Then Return

@@ -660,7 +660,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property AllowGrayed As Boolean
         Public Property GlyphAlignment As HorzAlignment
         Public Property CheckStyle As Integer
-        Public Property CheckBoxOptions As Object
         Public Event CheckedChanged As EventHandler
         Public Event CheckStateChanged As EventHandler
         Public Property Caption As String
@@ -690,7 +689,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return False
         End Function
         Protected Overrides Function GetDisplayTextCore(editValue As Object) As String
-            Return If(IsChecked(editValue), "Checked", "Unchecked")
+            Return ""
         End Function
         Friend Sub RaiseCheckedChanged(sender As Object)
             RaiseEvent CheckedChanged(sender, EventArgs.Empty)
