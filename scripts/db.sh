@@ -2,7 +2,7 @@
 # Starts the local PostgreSQL that stands in for SQL Server (Debian's postgresql 15, data in .pgdata/, on 127.0.0.1
 # at the port of 003_PLANMAN/src/App.config) and loads the schema 003_PLANMAN/db through the stand-in provider.
 # Idempotent: a running server is kept; the database is (re)created and loaded only when it is missing, when the
-# schema files changed since the last load, or with --reset.
+# schema files (or the function translation) changed since the last load, or with --reset.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 root=$(pwd)
@@ -13,6 +13,10 @@ db=$(grep -o 'Database=[A-Za-z0-9_]*' 003_PLANMAN/src/App.config | head -1 | cut
 user=$(grep -o 'Username=[A-Za-z0-9_]*' 003_PLANMAN/src/App.config | head -1 | cut -d= -f2)
 port=${port:-55432}; db=${db:-planman}; user=${user:-planman}
 reset=0; [ "${1:-}" = "--reset" ] && reset=1
+
+# one db.sh at a time (several programs may start it together)
+exec 9>"/tmp/planman-db-$port.lock"
+flock 9
 
 # PostgreSQL refuses to run as root: run its programs as the postgres user then.
 as_pg() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
@@ -29,7 +33,7 @@ if ! as_pg "$bin/pg_ctl" -D "$data" status >/dev/null 2>&1; then
 fi
 
 psql() { as_pg "$bin/psql" -h 127.0.0.1 -p "$port" -U "$user" -v ON_ERROR_STOP=1 -qtA "$@"; }
-stamp=$(cat 003_PLANMAN/db/*.sql stubs/SqlServer/*.vb stubs/SqlServer/*.sql 2>/dev/null | sha1sum | cut -c1-40)
+stamp=$(cat 003_PLANMAN/db/*.sql stubs/SqlServer/TSqlFunctions.vb 2>/dev/null | sha1sum | cut -c1-40)
 exists=$(psql -d postgres -c "SELECT 1 FROM pg_database WHERE datname = '$db'")
 loaded=""
 if [ "$exists" = 1 ]; then
@@ -40,7 +44,8 @@ if [ "$reset" = 1 ] || [ "$exists" != 1 ] || [ "$loaded" != "$stamp" ]; then
   psql -d postgres -c "CREATE DATABASE \"$db\" TEMPLATE template0 ENCODING 'UTF8'"
   loader=stubs/SqlServer/bin/Debug/SqlServer.exe
   [ -f "$loader" ] || dotnet build stubs/SqlServer/SqlServer.vbproj -nologo -v q >/dev/null
-  mono "$loader" "Host=127.0.0.1;Port=$port;Database=$db;Username=$user" 003_PLANMAN/db
+  mono "$loader" "Host=127.0.0.1;Port=$port;Database=$db;Username=$user" 003_PLANMAN/db ||
+    echo "db.sh: some schema batches failed (see above)" >&2
   psql -d "$db" -c "COMMENT ON SCHEMA public IS '$stamp'"
 fi
 echo "db.sh: PostgreSQL on 127.0.0.1:$port, database $db"

@@ -463,6 +463,20 @@ CREATE TABLE dbo.[dmTrangThaiHoc] (
 )
 GO
 
+CREATE TABLE dbo.[E_Baigiang] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_khau_bai] INT,
+    [Ten_bai_giang] NVARCHAR(500),
+    [Thoi_gian_bat_dau] DATETIME,
+    [Thoi_gian_ket_thuc] DATETIME,
+    [ID_sk_tkb] INT,
+    [So_tiet] INT,
+    [Thu] INT,
+    [Da_hoc] BIT DEFAULT 0,
+    [ID_Email] NVARCHAR(200)
+)
+GO
+
 CREATE TABLE dbo.[HR_DM_DONVIQUANLY] (
     [ID_dv] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_dv_cha] INT,
@@ -621,6 +635,18 @@ CREATE TABLE dbo.[MARK_TochucThiChiTiet_TC] (
     [So_bao_danh] NVARCHAR(50),
     [So_phach] NVARCHAR(50),
     [Tui_so] NVARCHAR(50)
+)
+GO
+
+CREATE TABLE dbo.[MARK_ToChucThiDangKyCaiThienDiem] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_sv] NVARCHAR(50),
+    [Hoc_ky] INT,
+    [Nam_hoc] NVARCHAR(20),
+    [ID_mon] INT,
+    [Lan_thi] INT,
+    [Duyet] BIT DEFAULT 0,
+    [Ngay_dang_ky] DATETIME
 )
 GO
 
@@ -867,13 +893,17 @@ CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTaoChiTiet] (
     [Tich_hop] FLOAT,
     [Tu_chon] BIT DEFAULT 0,
     [Tu_hoc] FLOAT,
-    [Mon_nganh] BIT DEFAULT 0
+    [Mon_nganh] BIT DEFAULT 0,
+    [He_so] FLOAT,
+    [Mon_toan_truong] BIT DEFAULT 0,
+    [So_hoc_trinh_tien_quyet] FLOAT
 )
 GO
 
 CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Ten_bai] NVARCHAR(500)
+    [Ten_bai] NVARCHAR(500),
+    [ID_lop_tc] INT
 )
 GO
 
@@ -1078,6 +1108,17 @@ CREATE TABLE dbo.[PLAN_KeHoachKy] (
 )
 GO
 
+CREATE TABLE dbo.[PLAN_KeHoachLamSang] (
+    [ID_kh_ls] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_kh_mon] INT,
+    [ID_bm] INT,
+    [Nhom] INT,
+    [Tu_tuan] INT,
+    [Den_tuan] INT,
+    [Ca_hoc] INT
+)
+GO
+
 CREATE TABLE dbo.[PLAN_KeHoachLop] (
     [ID_kh_lop] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_kh_tuan] INT,
@@ -1133,6 +1174,28 @@ CREATE TABLE dbo.[PLAN_KehoachMonChiTiet] (
     [Thoi_gian_thi] INT,
     [Tiet] INT,
     [Tu_ngay] DATETIME
+)
+GO
+
+CREATE TABLE dbo.[PLAN_KeHoachMonChiTiet_Thi] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_kh_mon] INT,
+    [ID_lop] INT,
+    [ID_nhom_thi] INT,
+    [Ngay_thi] DATETIME,
+    [Cap_tiet_thi] INT,
+    [Thoi_gian_thi] NVARCHAR(50),
+    [So_tiet_thi] INT,
+    [Nhom_thi_so] INT,
+    [ID_hinh_thuc_thi] INT,
+    [Tong_so_phong_thi] INT,
+    [So_sinh_vien] INT,
+    [Lan_thi] INT,
+    [Thu] INT,
+    [Tiet] INT,
+    [So_tiet] INT,
+    [Mo_ta] NVARCHAR(500),
+    [Hinh_thuc] NVARCHAR(50)
 )
 GO
 
@@ -1245,6 +1308,15 @@ CREATE TABLE dbo.[PLAN_LopTinChi_TC] (
 )
 GO
 
+CREATE TABLE dbo.[PLAN_MonGiaoVien] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_mon] INT,
+    [Hoc_ky] INT,
+    [Nam_hoc] NVARCHAR(20),
+    [So_giao_vien] INT
+)
+GO
+
 CREATE TABLE dbo.[PLAN_MonNgoaiKeHoach] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_mon] INT,
@@ -1321,6 +1393,15 @@ CREATE TABLE dbo.[PLAN_PhamViDangKyLop_TC] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_lop] INT,
     [ID_lop_tc] INT
+)
+GO
+
+CREATE TABLE dbo.[PLAN_PhanPhongThucHanh] (
+    [ID_phan_bo] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_kh_mon] INT,
+    [Top_thu] INT,
+    [ID_phong] INT,
+    [ID_cb] NVARCHAR(50)
 )
 GO
 
@@ -1888,6 +1969,16 @@ CREATE TABLE dbo.[STU_Lop] (
     [So_sv] INT,
     [Ten_lop] NVARCHAR(500),
     [Lop_chuyen_nganh] BIT DEFAULT 0
+)
+GO
+
+CREATE TABLE dbo.[STU_MienGiamHocPhi] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_sv] NVARCHAR(50),
+    [Hoc_ky] INT,
+    [Nam_hoc] NVARCHAR(20),
+    [Phan_tram] FLOAT,
+    [Ly_do] NVARCHAR(500)
 )
 GO
 

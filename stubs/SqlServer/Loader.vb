@@ -37,6 +37,10 @@ Namespace SqlServerStandIn
                             End Using
                             ok += 1
                         Catch ex As Exception
+                            If cn.State <> ConnectionState.Open Then
+                                Console.Error.WriteLine(Path.GetFileName(f) & " batch " & n & ": connection lost: " & ex.Message)
+                                Return failed + 1
+                            End If
                             failed += 1
                             Dim firstLine = batch.Trim().Split({ControlChars.Lf}, 2)(0).Trim()
                             Console.Error.WriteLine(Path.GetFileName(f) & " batch " & n & " (" & firstLine & "): " & ex.Message)

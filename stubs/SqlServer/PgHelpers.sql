@@ -1,5 +1,6 @@
 -- Stand-in for SQL Server: the T-SQL built-ins that PostgreSQL lacks, created in schema public
--- (search_path "public, pg_catalog", so public.replace wins over pg_catalog's).
+-- (search_path "public, pg_catalog", so public.replace wins over pg_catalog's). Run as one transaction, one process at a time.
+SELECT pg_advisory_xact_lock(7411);
 DO $$ BEGIN
   IF NOT EXISTS (SELECT 1 FROM pg_collation WHERE collname = 'ci') THEN
     CREATE COLLATION ci (provider = icu, locale = 'und-u-ks-level2', deterministic = false);
@@ -23,7 +24,7 @@ CREATE OR REPLACE FUNCTION charindex(text, text, int) RETURNS int LANGUAGE sql I
 CREATE OR REPLACE FUNCTION replace(text, text, text) RETURNS text LANGUAGE sql IMMUTABLE AS
   $f$ SELECT CASE WHEN $2 = '' THEN $1 ELSE regexp_replace($1 COLLATE "C",
         regexp_replace($2 COLLATE "C", '([.\\+*?\[^\]$(){}=!<>|:\-#])', '\\\1', 'g'),
-        pg_catalog.replace(pg_catalog.replace($3 COLLATE "C", '\', '\\'), '&', '\&'), 'gi') END $f$;
+        pg_catalog.replace($3 COLLATE "C", '\', '\\'), 'gi') END $f$;
 CREATE OR REPLACE FUNCTION string_split(text, text) RETURNS TABLE(value text) LANGUAGE sql IMMUTABLE AS
   $f$ SELECT unnest(string_to_array($1 COLLATE "C", $2 COLLATE "C")) $f$;
 CREATE OR REPLACE FUNCTION stuff(text, int, int, text) RETURNS text LANGUAGE sql IMMUTABLE AS
@@ -45,7 +46,7 @@ CREATE OR REPLACE FUNCTION eomonth(timestamp) RETURNS date LANGUAGE sql IMMUTABL
 CREATE OR REPLACE FUNCTION scope_identity() RETURNS numeric LANGUAGE plpgsql AS
   $f$ BEGIN RETURN lastval(); EXCEPTION WHEN OTHERS THEN RETURN NULL; END $f$;
 CREATE OR REPLACE FUNCTION object_id(text) RETURNS int LANGUAGE sql STABLE AS
-  $f$ SELECT to_regclass(lower(regexp_replace(regexp_replace($1 COLLATE "C", '^.*\.', ''), '[\[\]"]', '', 'g')))::oid::int $f$;
+  $f$ SELECT to_regclass(regexp_replace(lower(regexp_replace(regexp_replace($1 COLLATE "C", '^.*\.', ''), '[\[\]"]', '', 'g')), '^#+', 'tmp_'))::oid::int $f$;
 CREATE OR REPLACE FUNCTION object_id(text, text) RETURNS int LANGUAGE sql STABLE AS $f$ SELECT object_id($1) $f$;
 
 -- date parts: the part is passed quoted ('day', 'dd', 'd', ...); DATEFIRST is 7 (Sunday = 1).
@@ -126,6 +127,10 @@ CREATE OR REPLACE FUNCTION format_net(numeric, text) RETURNS text LANGUAGE sql I
     ELSE $1::text END $f$;
 
 CREATE OR REPLACE FUNCTION format_net(double precision, text) RETURNS text LANGUAGE sql IMMUTABLE AS $f$ SELECT format_net($1::numeric, $2) $f$;
+-- a value as SQL Server writes it in CONCAT and CONVERT(NVARCHAR, x): bit as 0/1
+CREATE OR REPLACE FUNCTION tsql_str(anynonarray) RETURNS text LANGUAGE sql IMMUTABLE AS $f$ SELECT $1::text $f$;
+CREATE OR REPLACE FUNCTION tsql_str(text) RETURNS text LANGUAGE sql IMMUTABLE AS $f$ SELECT $1 $f$;
+CREATE OR REPLACE FUNCTION tsql_str(boolean) RETURNS text LANGUAGE sql IMMUTABLE AS $f$ SELECT CASE WHEN $1 THEN '1' ELSE '0' END $f$;
 -- text + text
 CREATE OR REPLACE FUNCTION tsql_concat(text, text) RETURNS text LANGUAGE sql IMMUTABLE AS $f$ SELECT $1 || $2 $f$;
 DO $$ BEGIN
@@ -196,4 +201,4 @@ CREATE OR REPLACE VIEW tsql_sys_tables AS
   SELECT coalesce(n.name, c.relname)::text COLLATE ci AS name, c.oid::int AS object_id, 'U'::text AS type
   FROM pg_class c JOIN pg_namespace s ON s.oid = c.relnamespace LEFT JOIN sqlserver_names n ON n.lname = c.relname
   WHERE s.nspname = 'public' AND c.relkind = 'r' AND c.relname NOT LIKE 'sqlserver\_%';
-CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 5 $f$;
+CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 8 $f$;

@@ -13,7 +13,7 @@ Namespace SqlServerStandIn
     ''' <summary>Creates the helper functions once per database and process; keeps the column-name spellings.</summary>
     Public Module PgSetup
         Private ReadOnly _done As New HashSet(Of String)
-        Private Const HelpersVersion = 5
+        Private Const HelpersVersion = 8
         ''' <summary>lower-case name -> spelling of the schema (CREATE TABLE texts).</summary>
         Public ReadOnly Names As New Dictionary(Of String, String)
 
@@ -154,7 +154,12 @@ Namespace SqlServerStandIn
         End Sub
 
         Private Sub Cleanup()
-            For Each t In _identityInsert.ToList() : FixIdentity(t) : Next
+            For Each t In _identityInsert.ToList()
+                Try
+                    FixIdentity(t)
+                Catch
+                End Try
+            Next
             For Each t In _tempTables
                 Try
                     Using cmd As New NpgsqlCommand("DROP TABLE IF EXISTS " & t, _pg) : cmd.ExecuteNonQuery() : End Using
@@ -322,7 +327,7 @@ Namespace SqlServerStandIn
                     Dim prev = o(o.Count - 1)
                     Dim prevKw = prev.Kw
                     Dim cont = False
-                    If prevKw = "ON" OrElse prevKw = "FOR" Then cont = True
+                    If (prevKw = "ON" AndAlso (kw = "DELETE" OrElse kw = "UPDATE")) OrElse (prevKw = "FOR" AndAlso kw = "UPDATE") Then cont = True
                     If kw = "SET" AndAlso (prevKw = "DELETE" OrElse prevKw = "UPDATE") AndAlso o.Count > 1 AndAlso o(o.Count - 2).Is_("ON") Then cont = True
                     If kw = "IF" AndAlso prev.Is_("TABLE", "VIEW", "PROCEDURE", "PROC", "FUNCTION", "INDEX") Then cont = True
                     If kw = "ELSE" AndAlso caseD > 0 Then cont = True
@@ -470,19 +475,22 @@ Namespace SqlServerStandIn
 
         ''' <summary>SELECT/INSERT/UPDATE/DELETE/... statements; SELECT @x = ... assigns the last row's values.</summary>
         Private Sub ExecSql(t As List(Of Tok))
-            If t(0).Is_("SELECT") AndAlso t.Count > 2 AndAlso t(1).Kind = TokKind.Var AndAlso t(2).Text = "=" Then
+            ' SELECT [TOP n] @x = ... assigns
+            Dim vi = 1
+            If t.Count > 2 AndAlso t(1).Is_("TOP") Then vi = If(t(2).Text = "(", CloseParen(t, 2) + 1, 3)
+            If t(0).Is_("SELECT") AndAlso t.Count > vi + 1 AndAlso t(vi).Kind = TokKind.Var AndAlso t(vi + 1).Text = "=" Then
                 Dim iFrom = -1, d = 0
-                For j = 1 To t.Count - 1
+                For j = vi To t.Count - 1
                     If t(j).Text = "(" AndAlso t(j).Kind = TokKind.Op Then d += 1
                     If t(j).Text = ")" AndAlso t(j).Kind = TokKind.Op Then d -= 1
                     If d = 0 AndAlso t(j).Is_("FROM", "WHERE", "ORDER", "GROUP") Then iFrom = j : Exit For
                 Next
                 If iFrom < 0 Then iFrom = t.Count
                 Dim targets As New List(Of String)
-                Dim q As New List(Of Tok) From {t(0)}
-                For Each part In SplitArgs(t, 1, iFrom)
+                Dim q As List(Of Tok) = t.Take(vi).ToList()
+                For Each part In SplitArgs(t, vi, iFrom)
                     targets.Add(part(0).Text.Substring(1))
-                    If q.Count > 1 Then q.Add(New Tok(TokKind.Op, ","))
+                    If q.Count > vi Then q.Add(New Tok(TokKind.Op, ","))
                     q.AddRange(part.Skip(2))
                 Next
                 q.AddRange(t.Skip(iFrom))

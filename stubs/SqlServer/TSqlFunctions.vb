@@ -56,6 +56,7 @@ Namespace SqlServerStandIn
                 b.RunPg("DROP VIEW tvf_probe__", Nothing)
                 Dim outCols = String.Join(", ", cols.Rows.Cast(Of DataRow)().Select(Function(r) """" & CStr(r(0)) & """ " & CStr(r(1))))
                 b.RunPg("CREATE FUNCTION " & name & "(" & sig & ") RETURNS TABLE(" & outCols & ") LANGUAGE sql STABLE AS $tvf$ " & rw.Statement(body) & " $tvf$", Nothing)
+                AddConvertingOverloads(b, name, ps, "TABLE(" & outCols & ")", "SELECT * FROM " & name)
                 PgSetup.AddNames(b.ConnectionForNames, body.Where(Function(x) x.Kind = TokKind.Word OrElse x.Kind = TokKind.QName).Select(Function(x) x.Text))
                 Return
             End If
@@ -69,13 +70,22 @@ Namespace SqlServerStandIn
                 Gen(s, rw, decl, code)
             Next
             b.RunPg("CREATE FUNCTION " & name & "(" & sig & ") RETURNS " & retType & " LANGUAGE plpgsql STABLE AS $fn$ DECLARE " & decl.ToString() & " BEGIN " & code.ToString() & " RETURN NULL; END $fn$", Nothing)
-            ' SQL Server converts text arguments to number parameters: an overload taking text there
-            Dim numeric = {"integer", "bigint", "smallint"}
-            If ps.Any(Function(p) numeric.Contains(p.PgType) OrElse p.PgType.StartsWith("numeric")) Then
-                Dim sig2 = String.Join(", ", ps.Select(Function(p) If(numeric.Contains(p.PgType) OrElse p.PgType.StartsWith("numeric"), "text", p.PgType)))
-                Dim args2 = String.Join(", ", ps.Select(Function(p, n) "$" & (n + 1) & "::" & p.PgType))
-                b.RunPg("CREATE FUNCTION " & name & "(" & sig2 & ") RETURNS " & retType & " LANGUAGE sql STABLE AS $fn$ SELECT " & name & "(" & args2 & ") $fn$", Nothing)
-            End If
+            AddConvertingOverloads(b, name, ps, retType, "SELECT " & name)
+        End Sub
+
+        ''' <summary>SQL Server converts arguments between text and numbers: overloads where number parameters take text
+        ''' and text parameters take numbers (every combination, up to 4 parameters) call the function with the casts.</summary>
+        Private Sub AddConvertingOverloads(b As TSqlBatch, name As String, ps As List(Of FParam), returns As String, head As String)
+            Dim isNum = Function(t As String) t = "integer" OrElse t = "bigint" OrElse t = "smallint" OrElse t.StartsWith("numeric") OrElse t = "double precision"
+            Dim isText = Function(t As String) t.StartsWith("varchar") OrElse t.StartsWith("text")
+            If ps.Count = 0 OrElse ps.Count > 4 Then Return
+            For mask = 1 To (1 << ps.Count) - 1
+                Dim m = mask
+                Dim types = ps.Select(Function(p, n) If((m And (1 << n)) = 0, p.PgType, If(isNum(p.PgType), "text", If(isText(p.PgType), "numeric", Nothing)))).ToList()
+                If types.Contains(Nothing) Then Continue For
+                Dim args = String.Join(", ", ps.Select(Function(p, n) "$" & (n + 1) & "::" & p.PgType))
+                b.RunPg("CREATE FUNCTION " & name & "(" & String.Join(", ", types) & ") RETURNS " & returns & " LANGUAGE sql STABLE AS $fn$ " & head & "(" & args & ") $fn$", Nothing)
+            Next
         End Sub
 
         Private Function Expr(rw As TSqlRewriter, toks As IEnumerable(Of Tok)) As String

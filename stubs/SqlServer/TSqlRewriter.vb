@@ -565,7 +565,7 @@ Namespace SqlServerStandIn
         End Function
 
         ''' <summary>Function calls that change form. t(i) is the name, t(i+1) "(", t(e) ")".</summary>
-        Private Function RewriteCall(t As List(Of Tok), i As Integer, e As Integer, o As List(Of Tok)) As Boolean
+        Private Function RewriteCall(t As List(Of Tok), i As Integer, ByRef e As Integer, o As List(Of Tok)) As Boolean
             Dim name = t(i).Text.ToUpperInvariant()
             Dim args = SplitArgs(t, i + 2, e)
             Dim rwArg = Function(x As List(Of Tok)) RW(x, 0, x.Count)
@@ -595,14 +595,17 @@ Namespace SqlServerStandIn
                             v = {W(helper), R("(")}.Concat(v).Concat({R(",")}).Concat(rwArg(args(2))).Concat({R(")")}).ToList()
                         End If
                     End If
+                    If IsTextType(pgType) AndAlso args.Count = 2 Then v = {W("tsql_str"), R("(")}.Concat(v).Concat({R(")")}).ToList()
                     o.AddRange({W("CAST"), R("(")}) : o.AddRange(v) : o.Add(W("AS")) : o.Add(W(pgType)) : o.Add(R(")"))
-                Case "CAST", "TRY_CAST"
+                Case "CAST", "TRY_CAST""
                     Dim inner = t.Skip(i + 2).Take(e - i - 2).ToList()
                     Dim asAt = TopIndex(inner, 0, inner.Count, "AS")
                     If asAt < 0 Then Return False
                     Dim ti = asAt + 1
                     Dim pgType = MapType(inner, ti)
-                    o.AddRange({W("CAST"), R("(")}) : o.AddRange(RW(inner, 0, asAt)) : o.Add(W("AS")) : o.Add(W(pgType)) : o.Add(R(")"))
+                    Dim v = RW(inner, 0, asAt)
+                    If IsTextType(pgType) Then v = {W("tsql_str"), R("(")}.Concat(v).Concat({R(")")}).ToList()
+                    o.AddRange({W("CAST"), R("(")}) : o.AddRange(v) : o.Add(W("AS")) : o.Add(W(pgType)) : o.Add(R(")"))
                 Case "DATEADD", "DATEDIFF", "DATEPART", "DATENAME", "DATEDIFF_BIG"
                     Dim part = New Tok(TokKind.Str, AsciiLower(args(0)(0).Text))
                     o.Add(W(If(name = "DATEDIFF_BIG", "datediff", name.ToLowerInvariant())))
@@ -611,7 +614,7 @@ Namespace SqlServerStandIn
                     o.AddRange({W("getdate"), R("("), R(")")})
                 Case "CONCAT"
                     o.Add(W("concat"))
-                    AddArgs(o, args.Select(Function(x) {R("(")}.Concat(rwArg(x)).Concat({R(")"), R("::"), W("text")}).ToList()))
+                    AddArgs(o, args.Select(Function(x) {W("tsql_str"), R("(")}.Concat(rwArg(x)).Concat({R(")")}).ToList()))
                 Case "STRING_AGG"
                     ' STRING_AGG(x, sep) [WITHIN GROUP (ORDER BY ...)]
                     Dim arg0 = {R("(")}.Concat(rwArg(args(0))).Concat({R(")"), R("::"), W("text")}).ToList()
@@ -619,7 +622,8 @@ Namespace SqlServerStandIn
                     If e + 3 < t.Count AndAlso t(e + 1).Is_("WITHIN") AndAlso t(e + 2).Is_("GROUP") AndAlso t(e + 3).Text = "(" Then
                         Dim ge = CloseParen(t, e + 3)
                         o.AddRange(RW(t, e + 4, ge))
-                        t.RemoveRange(e + 1, ge - e)
+                        o.Add(R(")")) : e = ge
+                        Return True
                     End If
                     o.Add(R(")"))
                 Case "CHAR", "NCHAR"

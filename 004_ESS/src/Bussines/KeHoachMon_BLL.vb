@@ -6,7 +6,10 @@ Namespace ESS.Bussines
     Public Class KeHoachMon_BLL
         Private ReadOnly mList As New List(Of KeHoachMon)
         Private ReadOnly mHoc_ky As Integer
-        Private ReadOnly mNam_hoc As String
+        Private ReadOnly mNam_hoc As String = ""
+
+        Public Sub New()
+        End Sub
 
         Public Sub New(Hoc_ky As Integer, Nam_hoc As String, dsID_lops As String)
             mHoc_ky = Hoc_ky : mNam_hoc = If(Nam_hoc, "")
@@ -74,6 +77,87 @@ Namespace ESS.Bussines
             X("UPDATE PLAN_KeHoachMon SET ID_lop = @ID_lop, ID_mon = @ID_mon, Hoc_ky = @Hoc_ky, Nam_hoc = @Nam_hoc, STT_mon = @STT_mon, So_hoc_trinh = @So_hoc_trinh, " &
               "Ly_thuyet = @Ly_thuyet, Thuc_hanh = @Thuc_hanh, Bai_tap = @Bai_tap, Bai_tap_lon = @Bai_tap_lon, Thuc_tap = @Thuc_tap, So_top = @So_top, So_lop_lt = @So_lop_lt, " &
               "Tong_so_tiet = @Tong_so_tiet WHERE ID_kh_mon = @ID_kh_mon", ps.ToArray)
+        End Sub
+
+        ' ---- lecturers needed per subject in the term (PLAN_MonGiaoVien) ----
+        Public Function DanhSachHocPhan() As DataTable
+            Return Q("SELECT DISTINCT km.ID_mon, m.Ky_hieu, m.Ten_mon, km.So_hoc_trinh FROM PLAN_KeHoachMon km JOIN dmMonHoc m ON m.ID_mon = km.ID_mon " &
+                     "WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh ORDER BY km.ID_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+        End Function
+
+        Public Function Load_MonGiaoVien(Hoc_ky As Integer, Nam_hoc As String) As DataTable
+            Return Q("SELECT ID_mon, So_giao_vien FROM PLAN_MonGiaoVien WHERE Hoc_ky = @hk AND Nam_hoc = @nh", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")))
+        End Function
+
+        Public Function CheckExist_MonGiaoVien(ID_mon As Integer) As Boolean
+            Return N(S("SELECT COUNT(*) FROM PLAN_MonGiaoVien WHERE ID_mon = @m AND Hoc_ky = @hk AND Nam_hoc = @nh", P("@m", ID_mon), P("@hk", mHoc_ky), P("@nh", mNam_hoc))) > 0
+        End Function
+
+        Public Sub Insert_MonGiaoVien(ID_mon As Integer, So_giao_vien As Integer)
+            X("INSERT INTO PLAN_MonGiaoVien (ID_mon, Hoc_ky, Nam_hoc, So_giao_vien) VALUES (@m, @hk, @nh, @n)", P("@m", ID_mon), P("@hk", mHoc_ky), P("@nh", mNam_hoc), P("@n", So_giao_vien))
+        End Sub
+
+        Public Sub Update_MonGiaoVien(ID_mon As Integer, So_giao_vien As Integer)
+            X("UPDATE PLAN_MonGiaoVien SET So_giao_vien = @n WHERE ID_mon = @m AND Hoc_ky = @hk AND Nam_hoc = @nh", P("@n", So_giao_vien), P("@m", ID_mon), P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+        End Sub
+
+        Private Const PlanRows As String = "SELECT km.ID_kh_mon, km.ID_lop, l.Ten_lop, l.Khoa_hoc, l.ID_he, l.ID_khoa, l.So_sv, km.ID_mon, m.Ten_mon, m.ID_bm, km.So_top, km.Ly_thuyet AS LT, " &
+            "km.Thuc_hanh AS TH, km.Bai_tap AS BT, km.Bai_tap_lon AS BTL, km.Thuc_tap, km.Tong_so_tiet AS So_tiet, km.ID_cb, gv.Ma_cb, gv.Ho_ten, km.ID_phong_hoc, p.So_phong AS Ten_phong, p.Suc_chua " &
+            "FROM PLAN_KeHoachMon km JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = km.ID_cb " &
+            "LEFT JOIN dmPhongHoc p ON p.ID_phong = km.ID_phong_hoc WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh "
+
+        ' The term's plans with their lecturer and room, for assigning them.
+        Public Function PhanBoGiaoVien() As DataTable
+            Return Q(PlanRows & "ORDER BY l.Ten_lop, m.Ten_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+        End Function
+
+        Public Sub Update_KeHoachMon_GiaoVien(ID_kh_mon As Integer, ID_cb As String, ID_phong_hoc As Integer)
+            X("UPDATE PLAN_KeHoachMon SET ID_cb = @c, ID_phong_hoc = @p WHERE ID_kh_mon = @id", P("@c", If(String.IsNullOrEmpty(ID_cb) OrElse ID_cb = "0", DBNull.Value, CType(ID_cb, Object))),
+              P("@p", If(ID_phong_hoc > 0, CType(ID_phong_hoc, Object), DBNull.Value)), P("@id", ID_kh_mon))
+        End Sub
+
+        ' One row per practice group (Top_thu 1 .. So_top) of the term's plans with practice, with its room (PLAN_PhanPhongThucHanh).
+        Public Function PhanBoPhongThucHanh() As DataTable
+            Dim plans As DataTable = Q(PlanRows & "AND ISNULL(km.Thuc_hanh,0) > 0 ORDER BY l.Ten_lop, m.Ten_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+            Dim dt As DataTable = plans.Clone
+            dt.Columns.Add("Top_thu", GetType(Integer)) : dt.Columns.Add("ID_phong", GetType(Integer)) : dt.Columns.Add("ID_phan_bo", GetType(Integer))
+            dt.Columns("Ten_phong").ReadOnly = False
+            Dim pp As DataTable = Q("SELECT pp.ID_phan_bo, pp.ID_kh_mon, pp.Top_thu, pp.ID_phong, p.So_phong FROM PLAN_PhanPhongThucHanh pp JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = pp.ID_kh_mon " &
+                                    "LEFT JOIN dmPhongHoc p ON p.ID_phong = pp.ID_phong WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+            For Each r As DataRow In plans.Rows
+                For t As Integer = 1 To Math.Max(N(r("So_top")), 1)
+                    Dim nr As DataRow = dt.Rows.Add(r.ItemArray)
+                    nr("Top_thu") = t
+                    Dim hit = pp.Select("ID_kh_mon = " & N(r("ID_kh_mon")) & " AND Top_thu = " & t)
+                    If hit.Length > 0 Then nr("ID_phong") = N(hit(0)("ID_phong")) : nr("Ten_phong") = Str(hit(0)("So_phong")) : nr("ID_phan_bo") = N(hit(0)("ID_phan_bo"))
+                Next
+            Next
+            Return dt
+        End Function
+
+        ' Teaching notices by department: each lecturer's plans of the term with their periods.
+        Public Function GiayBaoKeHoachGiangDayBoMon() As DataTable
+            Return Q(PlanRows & "AND km.ID_cb IS NOT NULL ORDER BY m.ID_bm, gv.Ho_ten, l.Ten_lop", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+        End Function
+
+        ' Spreads each plan of the classes (comma list; "0" = all) without weekly rows evenly over weeks Tu_tuan..Den_tuan of the year.
+        Public Sub TaoKehoachChiTietMon(Hoc_ky As Integer, Nam_hoc As String, dsID_lops As String, Tu_tuan As Integer, Den_tuan As Integer)
+            Dim weeks As List(Of Integer) = Q("SELECT w.ID_kh_tuan FROM PLAN_KeHoachTuan w JOIN PLAN_KeHoachNam n ON n.ID_kh = w.ID_kh WHERE n.Nam_hoc = @nh AND w.Tuan_thu BETWEEN @tu AND @den ORDER BY w.Tuan_thu",
+                                              P("@nh", If(Nam_hoc, "")), P("@tu", Tu_tuan), P("@den", Den_tuan)).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))).ToList
+            If weeks.Count = 0 Then Return
+            Dim ps As New List(Of SqlParameter) From {P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, ""))}
+            Dim sql As String = "SELECT km.ID_kh_mon, ISNULL(km.Ly_thuyet,0) AS LT, ISNULL(km.Thuc_hanh,0) AS TH FROM PLAN_KeHoachMon km WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh " &
+                "AND NOT EXISTS (SELECT 1 FROM PLAN_KehoachMonChiTiet c WHERE c.ID_kh_mon = km.ID_kh_mon)"
+            If If(dsID_lops, "").Trim <> "" AndAlso dsID_lops.Trim <> "0" Then sql &= " AND km.ID_lop IN (" & InList("lop", dsID_lops, ps) & ")"
+            For Each r As DataRow In Q(sql, ps.ToArray).Rows
+                Dim lt As Integer = N(r("LT")), th As Integer = N(r("TH"))
+                For i As Integer = 0 To weeks.Count - 1
+                    Dim a As Integer = lt \ weeks.Count + If(i < lt Mod weeks.Count, 1, 0), b As Integer = th \ weeks.Count + If(i < th Mod weeks.Count, 1, 0)
+                    If a + b = 0 Then Continue For
+                    X("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh) VALUES (@m, @t, @s, @a, @b)",
+                      P("@m", N(r("ID_kh_mon"))), P("@t", weeks(i)), P("@s", a + b), P("@a", a), P("@b", b))
+                Next
+            Next
         End Sub
 
         ' Removes the plan with its weekly spread.

@@ -16,7 +16,7 @@ Namespace ESS.Bussines
 
     ' The weekly spread of each subject plan (PLAN_KeHoachMon) over the weeks of the year (PLAN_KehoachMonChiTiet.So_tiet).
     ' Grids show one row per subject plan and one column "T.<ID_kh_tuan>" per week.
-    Public Class KehoachMonChiTiet_BLL
+    Partial Public Class KehoachMonChiTiet_BLL
         Private mHoc_ky As Integer
         Private mNam_hoc As String = ""
         Private mdsID_lops As String = "0"

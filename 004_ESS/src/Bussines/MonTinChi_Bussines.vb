@@ -180,12 +180,13 @@ Namespace ESS.Bussines
         Private Shared Function LopParams(o As ESSLopTinChi) As List(Of SqlParameter)
             Dim dt = Function(d As Date) If(d = Date.MinValue, DBNull.Value, CType(d, Object))
             Dim cb = Function(s As String) If(String.IsNullOrEmpty(s) OrElse s = "0", DBNull.Value, CType(s, Object))
-            Return New List(Of SqlParameter) From {P("@ID_mon_tc", o.ID_mon_tc), P("@Ten_lop_hp", o.Ten_lop_hp), P("@STT_lop", o.STT_lop), P("@ID_lops", o.ID_lops), P("@ID_dts", o.ID_dts),
+            Dim txt = Function(s As String) If(String.IsNullOrEmpty(s), DBNull.Value, CType(s, Object))
+            Return New List(Of SqlParameter) From {P("@ID_mon_tc", o.ID_mon_tc), P("@Ten_lop_hp", o.Ten_lop_hp), P("@STT_lop", o.STT_lop), P("@ID_lops", txt(o.ID_lops)), P("@ID_dts", txt(o.ID_dts)),
                 P("@ID_lop_lt", o.ID_lop_lt), P("@isThuc_hanh", o.isThuc_hanh), P("@So_sv_min", o.So_sv_min), P("@So_sv_max", o.So_sv_max), P("@Tu_tuan", o.Tu_tuan), P("@Den_tuan", o.Den_tuan),
                 P("@Tu_ngay", dt(o.Tu_ngay)), P("@Den_ngay", dt(o.Den_ngay)), P("@Ca_hoc", o.Ca_hoc), P("@So_tiet_tuan", o.So_tiet_tuan), P("@ID_cb", cb(o.ID_cb)), P("@ID_cb2", cb(o.ID_cb2)),
                 P("@ID_cb3", cb(o.ID_cb3)), P("@ID_cb4", cb(o.ID_cb4)), P("@ID_cb5", cb(o.ID_cb5)), P("@ID_phong", If(o.ID_phong > 0, CType(o.ID_phong, Object), DBNull.Value)),
-                P("@ID_kh_mon", If(o.ID_kh_mon > 0, CType(o.ID_kh_mon, Object), DBNull.Value)), P("@Nhom_nganh", o.Nhom_nganh), P("@Nhom_chuyen_nganh", o.Nhom_chuyen_nganh),
-                P("@Nhom_dang_ky", o.Nhom_dang_ky), P("@Loai_lop", o.Loai_lop), P("@ID_lop_con", o.ID_lop_con), P("@He_so_ngoai_gio", o.He_so_ngoai_gio), P("@is_MienHoc", o.Is_MienHoc)}
+                P("@ID_kh_mon", If(o.ID_kh_mon > 0, CType(o.ID_kh_mon, Object), DBNull.Value)), P("@Nhom_nganh", txt(o.Nhom_nganh)), P("@Nhom_chuyen_nganh", txt(o.Nhom_chuyen_nganh)),
+                P("@Nhom_dang_ky", txt(o.Nhom_dang_ky)), P("@Loai_lop", o.Loai_lop), P("@ID_lop_con", o.ID_lop_con), P("@He_so_ngoai_gio", o.He_so_ngoai_gio), P("@is_MienHoc", o.Is_MienHoc)}
         End Function
 
         Private Const LopCols As String = "ID_mon_tc, Ten_lop_hp, STT_lop, ID_lops, ID_dts, ID_lop_lt, isThuc_hanh, So_sv_min, So_sv_max, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay, Ca_hoc, So_tiet_tuan, " &
@@ -233,7 +234,7 @@ Namespace ESS.Bussines
         ' Only the scope and the dates / weeks of the class.
         Public Function CapNhat_ESSLopTinChi_PhamVi_VALLALIN(o As ESSLopTinChi, ID_lop_tc As Integer) As Integer
             X("UPDATE PLAN_LopTinChi_TC SET ID_lops = @ID_lops, ID_dts = @ID_dts, Tu_tuan = @Tu_tuan, Den_tuan = @Den_tuan, Tu_ngay = @Tu_ngay, Den_ngay = @Den_ngay WHERE ID_lop_tc = @l",
-              P("@ID_lops", o.ID_lops), P("@ID_dts", o.ID_dts), P("@Tu_tuan", o.Tu_tuan), P("@Den_tuan", o.Den_tuan),
+              P("@ID_lops", If(o.ID_lops, "")), P("@ID_dts", If(o.ID_dts, "")), P("@Tu_tuan", o.Tu_tuan), P("@Den_tuan", o.Den_tuan),
               P("@Tu_ngay", If(o.Tu_ngay = Date.MinValue, DBNull.Value, CType(o.Tu_ngay, Object))), P("@Den_ngay", If(o.Den_ngay = Date.MinValue, DBNull.Value, CType(o.Den_ngay, Object))), P("@l", ID_lop_tc))
             X("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = @l", P("@l", ID_lop_tc))
             For Each s As String In If(o.ID_lops, "").Split(","c)

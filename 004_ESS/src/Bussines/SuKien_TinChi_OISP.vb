@@ -73,6 +73,18 @@ Namespace ESS.Bussines
             sk.SetLichHoc()
         End Sub
 
+        ' The same for a credit class (its Tu_tuan_trong_dot / Den_tuan_trong_dot).
+        Public Sub ConvertToTuanInDB(lop As ESSLopTinChi)
+            If lop.Tu_tuan_trong_dot >= 1 AndAlso lop.Tu_tuan_trong_dot <= mKhTuan.Count Then
+                Dim a = mKhTuan(lop.Tu_tuan_trong_dot - 1)
+                lop.Tu_tuan = a.Tuan_thu : lop.Tu_nam = a.Nam : lop.Tu_ngay = a.Tu_ngay
+            End If
+            If lop.Den_tuan_trong_dot >= 1 AndAlso lop.Den_tuan_trong_dot <= mKhTuan.Count Then
+                Dim b = mKhTuan(lop.Den_tuan_trong_dot - 1)
+                lop.Den_tuan = b.Tuan_thu : lop.Den_nam = b.Nam : lop.Den_ngay = b.Den_ngay
+            End If
+        End Sub
+
         Private Shared Function Params(sk As Su_kienModel) As List(Of SqlParameter)
             Return New List(Of SqlParameter) From {P("@ID_lop_tc", sk.ID_lop_tc), P("@Thu", sk.Thu), P("@Tiet", sk.Tiet), P("@So_tiet", sk.So_tiet),
                 P("@ID_phong", If(sk.ID_phong > 0, CType(sk.ID_phong, Object), DBNull.Value)), P("@ID_cb", If(sk.ID_cb = "" OrElse sk.ID_cb = "0", DBNull.Value, CType(sk.ID_cb, Object))),
@@ -113,6 +125,16 @@ Namespace ESS.Bussines
         Public Sub UpdateVALLALIN(sk As Su_kienModel, Nam_hoc As Object)
             Update(sk, Nam_hoc)
         End Sub
+
+        ' The simple weekly screen: removes the class's sessions on day sk.Thu, then adds sessions one by one.
+        Public Sub Delete_XepTheoTuan(sk As Su_kienModel)
+            X("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = @l AND Thu = @t", P("@l", sk.ID_lop_tc), P("@t", sk.Thu))
+            ListSuKien.RemoveAll(Function(x) x.ID_lop_tc = sk.ID_lop_tc AndAlso x.Thu = sk.Thu)
+        End Sub
+
+        Public Function InsertVALLALIN_XepTheoTuan(sk As Su_kienModel) As Integer
+            Return Insert(sk)
+        End Function
 
         Public Sub Update_PhongHoc(sk As Su_kienModel)
             X("UPDATE PLAN_SukiensTinChi_TC SET ID_phong = @p WHERE ID = @id", P("@p", If(sk.ID_phong > 0, CType(sk.ID_phong, Object), DBNull.Value)), P("@id", sk.ID))

@@ -71,7 +71,7 @@ Namespace ESS.Bussines
     ' The credit-class timetable of a registration period: its sessions, weeks, rooms and the clash checks of a placement.
     ' Two sessions clash when they fall on the same day, their periods overlap and their weeks (or dates) overlap,
     ' and they share the room, the lecturer or an administrative class.
-    Public Class ThoiKhoaBieu_OISP
+    Partial Public Class ThoiKhoaBieu_OISP
         Private mKy_dang_ky As Integer
         Private mTuan_thu As Integer
         Private mKhTuan As KeHoachTuan_BLL
@@ -108,7 +108,7 @@ Namespace ESS.Bussines
 
         ' Weeks Tu_tuan..Den_tuan of the period's school year (0 = the period's own weeks).
         Public Sub New(Ky_dang_ky As Integer, Tu_tuan As Integer, Den_tuan As Integer, Tuan_thu As Integer, LoadAll As Boolean)
-            Dim dot As DataRow = Dot(Ky_dang_ky)
+            Dim dot As DataRow = DotRow(Ky_dang_ky)
             Dim nam As Integer = If(dot Is Nothing, 0, N(Left(Str(dot("Nam_hoc")), 4)))
             If Tu_tuan = 0 AndAlso dot IsNot Nothing Then Tu_tuan = N(dot("Tu_tuan"))
             If Den_tuan = 0 AndAlso dot IsNot Nothing Then Den_tuan = N(dot("Den_tuan"))
@@ -125,7 +125,7 @@ Namespace ESS.Bussines
             Init(Ky_dang_ky, Tu_nam, Den_nam, Tu_tuan, Den_tuan, 0)
         End Sub
 
-        Private Shared Function Dot(Ky_dang_ky As Integer) As DataRow
+        Private Shared Function DotRow(Ky_dang_ky As Integer) As DataRow
             Dim dt As DataTable = Q("SELECT * FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = @k", P("@k", Ky_dang_ky))
             Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0))
         End Function
@@ -271,7 +271,12 @@ Namespace ESS.Bussines
             Dim mine As List(Of Integer) = LopsOf(sk)
             If mine.Count = 0 Then Return ""
             Return String.Join(vbCrLf, Others(sk, thu, tiet, Function(o) DatesOverlap(o, Tu_ngay, Den_ngay)).
-                Where(Function(o) o.ID_lop_tc <> sk.ID_lop_tc AndAlso LopsOf(o).Any(Function(x) mine.Contains(x))).Select(Function(o) "Trùng lịch lớp: " & Describe(o)))
+                Where(Function(o) Not BothGroupsOf(o, sk) AndAlso LopsOf(o).Any(Function(x) mine.Contains(x))).Select(Function(o) "Trùng lịch lớp: " & Describe(o)))
+        End Function
+
+        ' Two different practice groups of the same lecture class split its students: they may meet at the same time.
+        Private Shared Function BothGroupsOf(a As Su_kienModel, b As Su_kienModel) As Boolean
+            Return a.ID_lop_tc <> b.ID_lop_tc AndAlso a.ID_lop_lt > 0 AndAlso a.ID_lop_lt = b.ID_lop_lt
         End Function
 
         Private Function LopsOf(sk As Su_kienModel) As List(Of Integer)

@@ -3,7 +3,7 @@ Imports ESS.Objects
 Namespace ESS.Bussines
     ' Searches over the yearly-plan timetable (PLAN_Sukiens sk, its week t, class l, subject m, lecturer gv, room p).
     ' The screens hand in the WHERE text built from their own filters (aliases as above).
-    Public Class TimKiemThongKeTKB_BLL
+    Partial Public Class TimKiemThongKeTKB_BLL
         Inherits KeHoachTuan_BLL
 
         Private Const Src As String = "FROM PLAN_Sukiens sk JOIN PLAN_KeHoachTuan t ON t.ID_kh_tuan = sk.ID_kh_tuan JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon " &
@@ -77,5 +77,43 @@ Namespace ESS.Bussines
             Next
             Return id
         End Function
+    End Class
+End Namespace
+
+Namespace ESS.Bussines
+    Partial Public Class TimKiemThongKeTKB_BLL
+        ' Teaching periods per lecturer and subject placed in the weekly timetable (b = the week; filters from the screen: Nam_hoc, ID_bm, l.*, Tuan_thu, b.Tu_ngay).
+        Public Function ThongKeGioGiangTKB(where As String) As DataTable
+            Return ESSConnect.Connect.SelectTable("SELECT gv.ID_cb, gv.Ma_cb, gv.Ho_ten, l.Ten_lop, m.Ky_hieu, m.Ten_mon, SUM(sk.So_tiet) AS So_tiet FROM PLAN_Sukiens sk " &
+                "JOIN PLAN_KeHoachTuan b ON b.ID_kh_tuan = sk.ID_kh_tuan JOIN PLAN_KeHoachNam n ON n.ID_kh = b.ID_kh JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon " &
+                "JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon JOIN PLAN_GiaoVien gv ON gv.ID_cb = sk.ID_cb " &
+                "WHERE sk.Thu >= 0 AND " & where.Replace("Nam_hoc=", "n.Nam_hoc=").Replace("ID_bm=", "gv.ID_bm=") & " GROUP BY gv.ID_cb, gv.Ma_cb, gv.Ho_ten, l.Ten_lop, m.Ky_hieu, m.Ten_mon ORDER BY gv.Ho_ten, l.Ten_lop")
+        End Function
+
+        ' The same from the subject plans (lecturer of PLAN_KeHoachMon, its theory + practice periods).
+        Public Function ThongKeGioGiangKeHoach(where As String) As DataTable
+            Return ESSConnect.Connect.SelectTable("SELECT gv.ID_cb, gv.Ma_cb, gv.Ho_ten, l.Ten_lop, m.Ky_hieu, m.Ten_mon, ISNULL(km.Ly_thuyet,0) + ISNULL(km.Thuc_hanh,0) AS So_tiet FROM PLAN_KeHoachMon km " &
+                "JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon JOIN PLAN_GiaoVien gv ON gv.ID_cb = km.ID_cb " &
+                "WHERE " & where.Replace("Nam_hoc=", "km.Nam_hoc=").Replace("ID_bm=", "gv.ID_bm=").Replace("Hoc_ky=", "km.Hoc_ky=") & " ORDER BY gv.Ho_ten, l.Ten_lop")
+        End Function
+
+        ' Per lecturer of a department (0 = all): total periods of the term's credit-class sessions (weeks x periods) and the converted total (x subject coefficient).
+        Public Function ThongKe_TienGiang_Main(Hoc_ky As Integer, Nam_hoc As String, ID_bm As Integer) As DataTable
+            Return Q("SELECT gv.ID_cb AS ID_CB, gv.Ho_ten, gv.id_khoa AS ID_khoa, SUM(x.So_tiet) AS Tong_tiet, SUM(x.So_tiet * x.He_so) AS TongTiet_Da_QuyDoi FROM (" & TienGiang & ") x " &
+                     "JOIN PLAN_GiaoVien gv ON gv.ID_cb = x.ID_cb WHERE (@bm = 0 OR gv.ID_bm = @bm) GROUP BY gv.ID_cb, gv.Ho_ten, gv.id_khoa ORDER BY gv.Ho_ten",
+                     P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@bm", ID_bm))
+        End Function
+
+        ' Per lecturer and class: subject, students, periods, coefficient.
+        Public Function ThongKe_TienGiang_Sub(Hoc_ky As Integer, Nam_hoc As String, ID_bm As Integer) As DataTable
+            Return Q("SELECT x.ID_cb AS ID_CB, x.Ten_lop, x.Ten_mon, x.So_sinhvien, SUM(x.So_tiet) AS So_tiet, x.He_so, SUM(x.So_tiet * x.He_so) AS SoTiet_HD_SV FROM (" & TienGiang & ") x " &
+                     "JOIN PLAN_GiaoVien gv ON gv.ID_cb = x.ID_cb WHERE (@bm = 0 OR gv.ID_bm = @bm) GROUP BY x.ID_cb, x.Ten_lop, x.Ten_mon, x.So_sinhvien, x.He_so ORDER BY x.ID_cb, x.Ten_lop",
+                     P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@bm", ID_bm))
+        End Function
+
+        Private Const TienGiang As String = "SELECT s.ID_cb, l.Ten_lop_hp AS Ten_lop, dm.Ten_mon, ISNULL(m.He_so, 1) AS He_so, s.So_tiet * (s.Den_tuan - s.Tu_tuan + 1) AS So_tiet, " &
+            "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS So_sinhvien FROM PLAN_SukiensTinChi_TC s " &
+            "JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky " &
+            "JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND s.ID_cb IS NOT NULL AND s.Thu >= 0"
     End Class
 End Namespace

@@ -38,7 +38,7 @@ Namespace ESS.Bussines
     ' (PLAN_KehoachMonChiTiet.So_tiet), placed by day (Thu) and first period (Tiet) with room and lecturer.
     ' A placement clashes when another placed session of the week on that day overlaps its periods and shares its class,
     ' lecturer or room, or when the class / lecturer / room has an other event (PLAN_SuKienKhac*) there.
-    Public Class Xep_ThoiKhoaBieu_BLL
+    Partial Public Class Xep_ThoiKhoaBieu_BLL
         Private ReadOnly mHoc_ky As Integer
         Private ReadOnly mNam_hoc As String = ""
         Public ReadOnly Property Tuan_no As Integer
@@ -357,6 +357,7 @@ Namespace ESS.Bussines
                 X("DELETE FROM PLAN_Sukiens WHERE ID = @id", P("@id", id))
             Next
             mDeleted.Clear()
+            SaveNotes()
             For i As Integer = 0 To ds_sukiens.Count - 1
                 Dim s = ds_sukiens.Items(i)
                 Dim ps = {P("@Thu", s.Thu), P("@Tiet", s.Tiet), P("@So_tiet", s.So_tiet), P("@Ca_hoc", s.Ca_hoc), P("@ID_cb", If(s.ID_cb = "", DBNull.Value, CType(s.ID_cb, Object))),
@@ -463,7 +464,7 @@ Namespace ESS.Bussines
         End Sub
 
         ' ---- reports: one row per class / lecturer / room, one column "thu.tiet" per day and period ----
-        Private Function Report(keyName As String, rows As IEnumerable(Of Tuple(Of Object, String)), pick As Func(Of Su_kien, Object, Boolean), text As Func(Of Integer, String)) As DataTable
+        Private Function Report(keyName As String, rows As IEnumerable(Of Tuple(Of Object, String, Integer)), pick As Func(Of Su_kien, Object, Boolean), text As Func(Of Integer, String)) As DataTable
             Dim dt As New DataTable
             dt.Columns.Add("STT", GetType(Integer)) : dt.Columns.Add(keyName, GetType(String))
             For t As Integer = EnumNConst.Thu_bat_dau To EnumNConst.Thu_ket_thuc
@@ -471,9 +472,8 @@ Namespace ESS.Bussines
                     dt.Columns.Add(t & "." & p, GetType(String))
                 Next
             Next
-            Dim k As Integer = 0
             For Each r In rows
-                Dim row As DataRow = dt.Rows.Add(k, r.Item2) : k += 1
+                Dim row As DataRow = dt.Rows.Add(r.Item3, r.Item2)
                 For i As Integer = 0 To ds_sukiens.Count - 1
                     Dim s = ds_sukiens.Items(i)
                     If s.Thu < EnumNConst.Thu_bat_dau OrElse s.Thu > EnumNConst.Thu_ket_thuc OrElse s.Tiet < 0 OrElse Not pick(s, r.Item1) Then Continue For
@@ -489,14 +489,15 @@ Namespace ESS.Bussines
         Public Function Baocao_PLAN__Lop(ID_he As Object, Khoa_hoc As Object, ID_khoa As Object) As DataTable
             Dim ok As HashSet(Of Integer) = New HashSet(Of Integer)(Q("SELECT ID_lop FROM STU_Lop WHERE (@h = 0 OR ID_he = @h) AND (@kh = 0 OR Khoa_hoc = @kh) AND (@k = 0 OR ID_khoa = @k)",
                 P("@h", N(ID_he)), P("@kh", N(Khoa_hoc)), P("@k", N(ID_khoa))).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))))
-            Dim rows = Danhsach_lop().Rows.Cast(Of DataRow).Where(Function(r) ok.Contains(N(r("ID_lop")))).Select(Function(r) Tuple.Create(CObj(N(r("ID_lop"))), Str(r("Ten_lop"))))
+            Dim lops As DataTable = Danhsach_lop()
+            Dim rows = Enumerable.Range(0, lops.Rows.Count).Where(Function(i) ok.Contains(N(lops.Rows(i)("ID_lop")))).Select(Function(i) Tuple.Create(CObj(N(lops.Rows(i)("ID_lop"))), Str(lops.Rows(i)("Ten_lop")), i))
             Return Report("Ten_lop", rows, Function(s, id) s.ID_lop = CInt(id), Function(i) ds_sukiens.Ky_hieu(i) & vbCr & ds_sukiens.Ten_phong(i))
         End Function
 
         ' Lecturers (Nothing = all with sessions this week).
         Public Function Baocao_PLAN__giaovien(ID_bm As Object) As DataTable
             Dim src As DataTable = If(ID_bm Is Nothing, Danhsach_giaovien(), Danhsach_giaovien(ID_bm))
-            Dim rows = src.Rows.Cast(Of DataRow).Select(Function(r) Tuple.Create(CObj(Str(r("ID_cb"))), Str(r("Ten_giaovien"))))
+            Dim rows = Enumerable.Range(0, src.Rows.Count).Select(Function(i) Tuple.Create(CObj(Str(src.Rows(i)("ID_cb"))), Str(src.Rows(i)("Ten_giaovien")), i))
             Return Report("Ten_giaovien", rows, Function(s, id) s.ID_cb = CStr(id), Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ky_hieu(i) & vbCr & ds_sukiens.Ten_phong(i))
         End Function
 
@@ -509,7 +510,8 @@ Namespace ESS.Bussines
         End Function
 
         Public Function Baocao_PLAN__phong() As DataTable
-            Dim rows = Danhsach_phong().Rows.Cast(Of DataRow).Select(Function(r) Tuple.Create(CObj(N(r("ID_phong"))), Str(r("Ten_phong"))))
+            Dim ph As DataTable = Danhsach_phong()
+            Dim rows = Enumerable.Range(0, ph.Rows.Count).Select(Function(i) Tuple.Create(CObj(N(ph.Rows(i)("ID_phong"))), Str(ph.Rows(i)("Ten_phong")), i))
             Return Report("Ten_phong", rows, Function(s, id) s.ID_phong = CInt(id), Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ky_hieu(i))
         End Function
 

@@ -58,6 +58,38 @@ Namespace ESS.Bussines
         Public Property Ngay_bat_dau_hoc As Date
         Public Property Ngay_ket_thuc_hoc As Date
 
+        ''' <summary>Set on sessions that the clash checks skip.</summary>
+        Public Property has_cd As Boolean
+
+        ''' <summary>First and last date of the session (the dates SetLichHoc works out).</summary>
+        Public Property Ngay_bat_dau As Date
+            Get
+                Return Ngay_bat_dau_hoc
+            End Get
+            Set(value As Date)
+                Ngay_bat_dau_hoc = value
+            End Set
+        End Property
+
+        Public Property Ngay_ket_thuc As Date
+            Get
+                Return Ngay_ket_thuc_hoc
+            End Get
+            Set(value As Date)
+                Ngay_ket_thuc_hoc = value
+            End Set
+        End Property
+
+        ''' <summary>The session's classes, as ID_lops.</summary>
+        Public Property AID_lop As List(Of Integer)
+            Get
+                Return ID_lops
+            End Get
+            Set(value As List(Of Integer))
+                ID_lops = value
+            End Set
+        End Property
+
         Public Property ID_lop_tin_chi As Integer
             Get
                 Return ID_lop_tc

@@ -25,31 +25,16 @@ Namespace DevExpress.XtraGrid.Columns
     Public Class OptionsColumn
         Public Property AllowEdit As Boolean = True
         Public Property [ReadOnly] As Boolean
-        Public Property AllowFocus As Boolean = True
         Public Property AllowMerge As DefaultBoolean = DefaultBoolean.Default
         Public Property AllowSort As DefaultBoolean = DefaultBoolean.Default
-        Public Property AllowGroup As DefaultBoolean = DefaultBoolean.Default
-        Public Property AllowMove As Boolean = True
         Public Property AllowSize As Boolean = True
-        Public Property AllowShowHide As Boolean = True
         Public Property FixedWidth As Boolean
-        Public Property ShowCaption As Boolean = True
-        Public Property ShowInCustomizationForm As Boolean = True
-        Public Property ShowInExpressionEditor As Boolean = True
-        Public Property TabStop As Boolean = True
-        Public Property Printable As DefaultBoolean = DefaultBoolean.Default
-        Public Property ImmediateUpdateRowPosition As DefaultBoolean = DefaultBoolean.Default
-        Public Property AllowIncrementalSearch As Boolean = True
     End Class
 
     Public Class OptionsColumnFilter
-        Public Property AllowFilter As Boolean = True
         Public Property AllowAutoFilter As Boolean = True
         Public Property FilterPopupMode As FilterPopupMode
         Public Property ShowEmptyDateFilter As Boolean = True
-        Public Property AutoFilterCondition As Integer
-        Public Property ImmediateUpdateAutoFilter As Boolean = True
-        Public Property ShowBlanksFilterItems As DefaultBoolean = DefaultBoolean.Default
     End Class
 
     Public Class GridColumnImageOptions
@@ -80,15 +65,10 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property MaxWidth As Integer
         Public Property ToolTip As String = ""
         Public Property UnboundType As DevExpress.Data.UnboundColumnType
-        Public Property UnboundExpression As String = ""
         Public Property ShowButtonMode As ShowButtonModeEnum
         Public Property SortMode As ColumnSortMode
-        Public Property CustomizationCaption As String = ""
         Public Property ImageIndex As Integer = -1
         Public Property ImageAlignment As StringAlignment
-        Public Property ColumnEditName As String = ""
-        Public Property FieldNameSortGroup As String = ""
-        Public Property GroupInterval As Integer
         Public Property AppearanceHeader As New AppearanceObject()
         Public Property AppearanceCell As New AppearanceObject()
         Public ReadOnly Property OptionsColumn As New OptionsColumn()
@@ -211,11 +191,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
         End Property
 
-        Public ReadOnly Property ColumnHandle As Integer
-            Get
-                Return AbsoluteIndex
-            End Get
-        End Property
 
         Public ReadOnly Property Images As Object
             Get

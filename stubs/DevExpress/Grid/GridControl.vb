@@ -155,11 +155,7 @@ Namespace DevExpress.XtraGrid
             End Get
         End Property
 
-        Public Property UseEmbeddedNavigator As Boolean
-        Public Property ShowOnlyPredefinedDetails As Boolean
         Public Property MenuManager As Object
-        Public Property ToolTipController As Object
-        Public Property UseDisabledStatePainter As Boolean = True
 
         Public ReadOnly Property LookAndFeel As DevExpress.LookAndFeel.UserLookAndFeel
             Get
@@ -276,22 +272,14 @@ Namespace DevExpress.XtraGrid
             If cv IsNot Nothing Then cv.Print()
         End Sub
 
-        Public ReadOnly Property IsPrintingAvailable As Boolean
-            Get
-                Return True
-            End Get
-        End Property
 
         ' Events of the inner DataGridView are raised as the grid control's own, in the control's coordinates.
-        Friend Sub RaiseMouse(kind As Integer, e As MouseEventArgs)
-            Dim p = PointToClient(Host.PointToScreen(e.Location))
-            Dim a As New MouseEventArgs(e.Button, e.Clicks, p.X, p.Y, e.Delta)
+        Friend Sub RaiseMouse(kind As Integer, a As MouseEventArgs)
             Select Case kind
                 Case 0 : OnMouseDown(a)
                 Case 1 : OnMouseMove(a)
                 Case 2 : OnMouseUp(a)
-                Case 3 : OnMouseClick(a)
-                Case 4 : OnMouseDoubleClick(a)
+                Case 3 : OnMouseWheel(a)
             End Select
         End Sub
 
@@ -320,7 +308,7 @@ Namespace DevExpress.XtraGrid
                 For Each v As BaseView In _views.ToArray()
                     Dim cv = TryCast(v, ColumnView)
                     If cv Is Nothing Then Continue For
-                    If cv.IsLookUpView Then cv.DetachHost() Else cv.SetDataSource(Nothing, "")
+                    If cv.IsLookUpView Then cv.DetachHost() Else cv.ReleaseData()
                 Next
             End If
             MyBase.Dispose(disposing)
@@ -352,7 +340,6 @@ Namespace DevExpress.XtraGrid
     ''' Master-detail levels; the stand-in shows the master level only.
     Public Class GridLevelNode
         Public Property RelationName As String = ""
-        Public Property LevelTemplate As BaseView
         Public ReadOnly Property Nodes As New GridLevelNodeCollection()
     End Class
 
@@ -373,7 +360,6 @@ Namespace DevExpress.XtraGrid
     ''' The navigator bar under the grid; its settings are kept.
     Public Class ControlNavigator
         Public Property Buttons As Object
-        Public Property TextStringFormat As String = ""
         Public Property Visible As Boolean
         Public Property Margin As Padding
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject()

@@ -30,6 +30,7 @@ Namespace DevExpress.XtraGrid
         Private _downHandle As Integer = GridControl.InvalidRowHandle
         Private _downColumn As GridColumn
         Private ReadOnly _textItems As New Dictionary(Of GridColumn, RepositoryItem)
+        Private _groupFont As Font
 
         Public Sub New(grid As GridControl)
             _grid = grid
@@ -52,6 +53,7 @@ Namespace DevExpress.XtraGrid
             RowTemplate.Height = 22
             StandardTab = True
             DoubleBuffered = True
+            EnableHeadersVisualStyles = False
         End Sub
 
         ''' Multi-select with a check box per row (drawn in the row indicator).
@@ -72,6 +74,7 @@ Namespace DevExpress.XtraGrid
         Friend Sub SetView(v As ColumnView)
             CloseEditorInternal(False)
             _view = v
+            If v IsNot Nothing AndAlso v.DragSource IsNot Nothing AndAlso v.DragSource.Behavior.AllowDrop Then AllowDrop = True
             SyncAll()
         End Sub
 
@@ -87,6 +90,14 @@ Namespace DevExpress.XtraGrid
                                               _postedLayout = False
                                               SyncAll()
                                           End Sub))
+        End Sub
+
+        ''' Applies a pending layout change now (before measuring or hit-testing).
+        Private Sub FlushLayout()
+            If _postedLayout OrElse _layoutPending Then
+                _layoutPending = False
+                SyncAll()
+            End If
         End Sub
 
         Friend Sub PostSync()
@@ -145,14 +156,14 @@ Namespace DevExpress.XtraGrid
             Try
                 CloseEditorInternal(True)
                 If _view Is Nothing Then
-                    RowCount = 0
+                    Rows.Clear()
                     Columns.Clear()
                     _cols.Clear()
                     Return
                 End If
                 _view.EnsureRows()
                 SyncColumns()
-                RowCount = 0
+                Rows.Clear()
                 SyncRowsCore()
             Finally
                 _syncing -= 1
@@ -165,7 +176,7 @@ Namespace DevExpress.XtraGrid
 
         Private Sub SyncColumns()
             Dim ov = _view.OptionsView
-            RowCount = 0
+            Rows.Clear()
             Columns.Clear()
             _cols.Clear()
             Dim vis = _view.GetVisibleColumns()
@@ -215,6 +226,7 @@ Namespace DevExpress.XtraGrid
                 End Select
             Next
             ApplyAppearance(DefaultCellStyle, _view.Appearance.Row)
+            _groupFont = Nothing
             ScrollBars = If(ov.ColumnAutoWidth AndAlso _cols.All(Function(c) Not c.OptionsColumn.FixedWidth), ScrollBars.Vertical, ScrollBars.Both)
             ColumnHeadersVisible = ov.ShowColumnHeaders OrElse Banded IsNot Nothing
             RowHeadersVisible = ov.ShowIndicator OrElse CheckBoxSelect
@@ -270,7 +282,10 @@ Namespace DevExpress.XtraGrid
             If _view Is Nothing OrElse ColumnCount = 0 Then Return
             Dim n = _view.DisplayCount() + _offset
             If _editor IsNot Nothing AndAlso Not _editFilter Then CloseEditorInternal(True)
-            If RowCount <> n Then RowCount = n
+            If RowCount <> n Then
+                If n < RowCount \ 2 Then Rows.Clear()
+                RowCount = n
+            End If
         End Sub
 
         Friend Sub UpdateChrome()
@@ -399,63 +414,71 @@ Namespace DevExpress.XtraGrid
         ' ---------------- values ----------------
         Protected Overrides Sub OnCellValueNeeded(e As DataGridViewCellValueEventArgs)
             MyBase.OnCellValueNeeded(e)
-            If _view Is Nothing OrElse e.ColumnIndex >= _cols.Count Then Return
-            Dim gc = _cols(e.ColumnIndex)
-            Dim chk = CheckItem(gc)
-            If e.RowIndex < _offset Then
-                e.Value = If(chk Is Nothing, CObj(gc.FilterText), False)
-                Return
-            End If
-            Dim h = HandleAt(e.RowIndex)
-            If _view.IsGroupRow(h) Then
-                e.Value = If(chk Is Nothing, CObj(""), False)
-                Return
-            End If
-            Dim v = _view.GetRowCellValue(h, gc)
-            If chk IsNot Nothing Then
-                e.Value = chk.IsChecked(v)
-            Else
-                e.Value = _view.DisplayTextOf(gc, v, h)
-            End If
+            Try
+                If _view Is Nothing OrElse e.ColumnIndex >= _cols.Count Then Return
+                Dim gc = _cols(e.ColumnIndex)
+                Dim chk = CheckItem(gc)
+                If e.RowIndex < _offset Then
+                    e.Value = If(chk Is Nothing, CObj(gc.FilterText), False)
+                    Return
+                End If
+                Dim h = HandleAt(e.RowIndex)
+                If _view.IsGroupRow(h) Then
+                    e.Value = If(chk Is Nothing, CObj(""), False)
+                    Return
+                End If
+                Dim v = _view.GetRowCellValue(h, gc)
+                If chk IsNot Nothing Then
+                    e.Value = chk.IsChecked(v)
+                Else
+                    e.Value = _view.DisplayTextOf(gc, v, h)
+                End If
+            Catch ex As Exception
+                ' a handler's error while painting must not break the grid's painting
+            End Try
         End Sub
 
         Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
             MyBase.OnCellFormatting(e)
-            If _view Is Nothing OrElse e.RowIndex < _offset OrElse e.ColumnIndex < 0 OrElse e.ColumnIndex >= _cols.Count Then Return
-            Dim h = HandleAt(e.RowIndex)
-            If Not _view.IsDataRow(h) Then Return
-            Dim gc = _cols(e.ColumnIndex)
-            Dim st = e.CellStyle
-            Dim ap = _view.Appearance
-            Dim disp = e.RowIndex - _offset
-            If _view.OptionsView.EnableAppearanceEvenRow AndAlso disp Mod 2 = 1 Then ApplyAppearance(st, ap.EvenRow)
-            If _view.OptionsView.EnableAppearanceOddRow AndAlso disp Mod 2 = 0 Then ApplyAppearance(st, ap.OddRow)
-            ApplyAppearance(st, gc.AppearanceCell)
-            Dim rs As New AppearanceObject()
-            _view.OnRowStyle(New RowStyleEventArgs(h, rs))
-            ApplyAppearance(st, rs)
-            Dim cs As New AppearanceObject()
-            _view.OnRowCellStyle(New RowCellStyleEventArgs(h, gc, cs))
-            ApplyAppearance(st, cs)
-            Dim custom = If(cs.Options.UseBackColor, cs.BackColor, If(rs.Options.UseBackColor, rs.BackColor, Color.Empty))
-            Dim focused = h = _view.FocusedRowHandle
-            Dim selA As AppearanceObject = Nothing
-            If focused AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.ColumnIndex = e.ColumnIndex AndAlso _view.OptionsSelection.EnableAppearanceFocusedCell AndAlso _view.FocusRectStyle <> DrawFocusRectStyle.RowFocus AndAlso ap.FocusedCell.Options.UseBackColor Then
-                selA = ap.FocusedCell
-            ElseIf focused AndAlso ap.FocusedRow.Options.UseBackColor AndAlso _view.OptionsSelection.EnableAppearanceFocusedRow Then
-                selA = ap.FocusedRow
-            ElseIf ap.SelectedRow.Options.UseBackColor Then
-                selA = ap.SelectedRow
-            End If
-            If selA IsNot Nothing Then
-                st.SelectionBackColor = selA.BackColor
-                st.SelectionForeColor = selA.GetForeColor(st.ForeColor)
-            ElseIf Not custom.IsEmpty Then
-                st.SelectionBackColor = Blend(custom, SystemColors.Highlight)
-                st.SelectionForeColor = st.ForeColor
-            ElseIf focused AndAlso Not _view.OptionsSelection.EnableAppearanceFocusedCell AndAlso Not _view.OptionsSelection.MultiSelect Then
-                st.SelectionBackColor = SystemColors.Highlight
-            End If
+            Try
+                If _view Is Nothing OrElse e.RowIndex < _offset OrElse e.ColumnIndex < 0 OrElse e.ColumnIndex >= _cols.Count Then Return
+                Dim h = HandleAt(e.RowIndex)
+                If Not _view.IsDataRow(h) Then Return
+                Dim gc = _cols(e.ColumnIndex)
+                Dim st = e.CellStyle
+                Dim ap = _view.Appearance
+                Dim disp = e.RowIndex - _offset
+                If _view.OptionsView.EnableAppearanceEvenRow AndAlso disp Mod 2 = 1 Then ApplyAppearance(st, ap.EvenRow)
+                If _view.OptionsView.EnableAppearanceOddRow AndAlso disp Mod 2 = 0 Then ApplyAppearance(st, ap.OddRow)
+                ApplyAppearance(st, gc.AppearanceCell)
+                Dim rs As New AppearanceObject()
+                _view.OnRowStyle(New RowStyleEventArgs(h, rs))
+                ApplyAppearance(st, rs)
+                Dim cs As New AppearanceObject()
+                _view.OnRowCellStyle(New RowCellStyleEventArgs(h, gc, cs))
+                ApplyAppearance(st, cs)
+                Dim custom = If(cs.Options.UseBackColor, cs.BackColor, If(rs.Options.UseBackColor, rs.BackColor, Color.Empty))
+                Dim focused = h = _view.FocusedRowHandle
+                Dim selA As AppearanceObject = Nothing
+                If focused AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.ColumnIndex = e.ColumnIndex AndAlso _view.OptionsSelection.EnableAppearanceFocusedCell AndAlso _view.FocusRectStyle <> DrawFocusRectStyle.RowFocus AndAlso ap.FocusedCell.Options.UseBackColor Then
+                    selA = ap.FocusedCell
+                ElseIf focused AndAlso ap.FocusedRow.Options.UseBackColor AndAlso _view.OptionsSelection.EnableAppearanceFocusedRow Then
+                    selA = ap.FocusedRow
+                ElseIf ap.SelectedRow.Options.UseBackColor Then
+                    selA = ap.SelectedRow
+                End If
+                If selA IsNot Nothing Then
+                    st.SelectionBackColor = selA.BackColor
+                    st.SelectionForeColor = selA.GetForeColor(st.ForeColor)
+                ElseIf Not custom.IsEmpty Then
+                    st.SelectionBackColor = Blend(custom, SystemColors.Highlight)
+                    st.SelectionForeColor = st.ForeColor
+                ElseIf focused AndAlso Not _view.OptionsSelection.EnableAppearanceFocusedCell AndAlso Not _view.OptionsSelection.MultiSelect Then
+                    st.SelectionBackColor = SystemColors.Highlight
+                End If
+            Catch ex As Exception
+                ' a handler's error while painting must not break the grid's painting
+            End Try
         End Sub
 
         Private Shared Function Blend(a As Color, b As Color) As Color
@@ -476,10 +499,30 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         ' ---------------- mouse and keys ----------------
+        Private _mouseHandled As Boolean
+
+        ''' Raises a mouse event on the view and the grid control (DXMouseEventArgs in the control's coordinates);
+        ''' True when a handler set Handled.
+        Private Function RaiseDX(kind As Integer, e As MouseEventArgs) As Boolean
+            Dim p = _grid.PointToClient(PointToScreen(e.Location))
+            Dim a As New DXMouseEventArgs(e.Button, e.Clicks, p.X, p.Y, e.Delta)
+            If _view IsNot Nothing Then _view.RaiseMouse(kind, a)
+            _grid.RaiseMouse(kind, a)
+            Return a.Handled
+        End Function
+
+        Private Function RaiseDXOther(kind As Integer) As Boolean
+            Dim p = _grid.PointToClient(MousePosition)
+            Dim a As New DXMouseEventArgs(MouseButtons.Left, If(kind = 1, 2, 1), p.X, p.Y, 0)
+            If _view IsNot Nothing Then _view.RaiseOther(kind, a)
+            _grid.RaiseOther(kind, a)
+            Return a.Handled
+        End Function
+
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
-            If _view IsNot Nothing Then _view.RaiseMouse(0, e)
-            _grid.RaiseMouse(0, e)
+            _mouseHandled = RaiseDX(0, e)
             If _editor IsNot Nothing AndAlso Not _editor.Bounds.Contains(e.Location) Then CloseEditorInternal(True)
+            If _mouseHandled Then Return
             If _view IsNot Nothing AndAlso CheckBoxSelect AndAlso e.Button = MouseButtons.Left Then
                 Dim ht = HitTest(e.X, e.Y)
                 If ht.Type = DataGridViewHitTestType.RowHeader AndAlso ht.RowIndex >= _offset Then
@@ -509,42 +552,79 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
-            If _view IsNot Nothing Then _view.RaiseMouse(1, e)
-            _grid.RaiseMouse(1, e)
+            If RaiseDX(1, e) Then Return
             MyBase.OnMouseMove(e)
         End Sub
 
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
             MyBase.OnMouseUp(e)
-            If _view IsNot Nothing Then _view.RaiseMouse(2, e)
-            _grid.RaiseMouse(2, e)
+            If RaiseDX(2, e) OrElse _mouseHandled Then Return
             If e.Button = MouseButtons.Right AndAlso _view IsNot Nothing Then
                 Dim gp = _grid.PointToClient(PointToScreen(e.Location))
                 Dim hi = _view.CalcHitInfo(gp)
                 Dim kind = If(hi.InColumnPanel, GridMenuType.Column, If(hi.InRow, GridMenuType.Row, GridMenuType.User))
                 Dim menu As New DevExpress.XtraGrid.Menu.GridViewMenu(TryCast(_view, GridView))
+                If kind = GridMenuType.Column AndAlso hi.Column IsNot Nothing AndAlso _view.OptionsMenu.EnableColumnMenu Then FillColumnMenu(menu, hi.Column)
                 Dim a As New PopupMenuShowingEventArgs(kind, menu, hi, gp)
                 _view.OnPopupMenuShowing(a)
                 If a.Allow AndAlso a.Menu IsNot Nothing AndAlso a.Menu.Items.Count > 0 Then a.Menu.ShowPopup(_grid, gp)
             End If
         End Sub
 
+        ''' The column header menu: sorting, grouping, best fit, auto filter row and find panel.
+        Private Sub FillColumnMenu(menu As DevExpress.XtraGrid.Menu.GridViewMenu, gc As GridColumn)
+            Dim loc = DevExpress.XtraGrid.Localization.GridLocalizer.Active
+            Dim add = Sub(id As DevExpress.XtraGrid.Localization.GridStringId, group As Boolean, act As Action)
+                          menu.Items.Add(New DevExpress.Utils.Menu.DXMenuItem(loc.GetLocalizedString(id), Sub() act()) With {.BeginGroup = group})
+                      End Sub
+            If _view.OptionsCustomization.AllowSort AndAlso gc.OptionsColumn.AllowSort <> DefaultBoolean.False Then
+                add(DevExpress.XtraGrid.Localization.GridStringId.MenuColumnSortAscending, False, Sub() SortBy(gc, DevExpress.Data.ColumnSortOrder.Ascending))
+                add(DevExpress.XtraGrid.Localization.GridStringId.MenuColumnSortDescending, False, Sub() SortBy(gc, DevExpress.Data.ColumnSortOrder.Descending))
+                If gc.SortOrder <> DevExpress.Data.ColumnSortOrder.None AndAlso gc.GroupIndex < 0 Then add(DevExpress.XtraGrid.Localization.GridStringId.MenuColumnClearSorting, False, Sub() gc.SortOrder = DevExpress.Data.ColumnSortOrder.None)
+            End If
+            If gc.GroupIndex >= 0 Then
+                add(DevExpress.XtraGrid.Localization.GridStringId.MenuColumnUnGroup, True, Sub() gc.GroupIndex = -1)
+            Else
+                add(DevExpress.XtraGrid.Localization.GridStringId.MenuColumnGroup, True, Sub()
+                                                                                             gc.GroupIndex = _view.GroupCount
+                                                                                             _view.ExpandAllGroups()
+                                                                                         End Sub)
+            End If
+            add(DevExpress.XtraGrid.Localization.GridStringId.MenuColumnBestFit, True, Sub() BestFit(gc))
+            add(If(_view.OptionsView.ShowAutoFilterRow, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnAutoFilterRowHide, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnAutoFilterRowShow), True,
+                Sub() _view.OptionsView.ShowAutoFilterRow = Not _view.OptionsView.ShowAutoFilterRow)
+            add(If(_view.OptionsFind.AlwaysVisible, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnFindFilterHide, DevExpress.XtraGrid.Localization.GridStringId.MenuColumnFindFilterShow), False,
+                Sub()
+                    _view.OptionsFind.AlwaysVisible = Not _view.OptionsFind.AlwaysVisible
+                    If Not _view.OptionsFind.AlwaysVisible Then _view.ApplyFindFilter("")
+                    UpdateChrome()
+                End Sub)
+        End Sub
+
+        Private Sub SortBy(gc As GridColumn, order As DevExpress.Data.ColumnSortOrder)
+            If gc.GroupIndex >= 0 Then
+                gc.SortOrder = order
+                Return
+            End If
+            Dim keep = _view.SortInfo.Take(_view.GroupCount).ToList()
+            keep.Add(New GridColumnSortInfo(gc, order))
+            _view.SortInfo.ClearAndAddRange(keep.ToArray(), _view.GroupCount)
+        End Sub
+
         Protected Overrides Sub OnMouseWheel(e As MouseEventArgs)
             CloseEditorInternal(True)
-            If _view IsNot Nothing Then _view.RaiseMouse(3, e)
+            RaiseDX(3, e)
             MyBase.OnMouseWheel(e)
         End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)
             MyBase.OnClick(e)
-            If _view IsNot Nothing Then _view.RaiseOther(0, e)
-            _grid.RaiseOther(0, e)
+            If RaiseDXOther(0) Then _mouseHandled = True
         End Sub
 
         Protected Overrides Sub OnDoubleClick(e As EventArgs)
             MyBase.OnDoubleClick(e)
-            If _view IsNot Nothing Then _view.RaiseOther(1, e)
-            _grid.RaiseOther(1, e)
+            If RaiseDXOther(1) Then _mouseHandled = True
         End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
@@ -560,11 +640,13 @@ Namespace DevExpress.XtraGrid
         Protected Overrides Sub OnDragOver(e As DragEventArgs)
             MyBase.OnDragOver(e)
             _grid.RaiseOther(2, e)
+            If _view IsNot Nothing AndAlso _view.DragSource IsNot Nothing Then _view.DragSource.OnDragOver(e)
         End Sub
 
         Protected Overrides Sub OnDragDrop(e As DragEventArgs)
             MyBase.OnDragDrop(e)
             _grid.RaiseOther(3, e)
+            If _view IsNot Nothing AndAlso _view.DragSource IsNot Nothing Then _view.DragSource.OnDragDrop(e)
         End Sub
 
         Protected Overrides Sub OnDragEnter(e As DragEventArgs)
@@ -589,13 +671,7 @@ Namespace DevExpress.XtraGrid
             If Not _view.OptionsCustomization.AllowSort OrElse gc.OptionsColumn.AllowSort = DefaultBoolean.False Then Return
             CloseEditorInternal(True)
             Dim order = If(gc.SortOrder = DevExpress.Data.ColumnSortOrder.Ascending, DevExpress.Data.ColumnSortOrder.Descending, DevExpress.Data.ColumnSortOrder.Ascending)
-            If (ModifierKeys And Keys.Shift) = Keys.Shift OrElse gc.GroupIndex >= 0 Then
-                gc.SortOrder = order
-            Else
-                Dim keep = _view.SortInfo.Take(_view.GroupCount).ToList()
-                keep.Add(New GridColumnSortInfo(gc, order))
-                _view.SortInfo.ClearAndAddRange(keep.ToArray(), _view.GroupCount)
-            End If
+            If (ModifierKeys And Keys.Shift) = Keys.Shift Then gc.SortOrder = order Else SortBy(gc, order)
         End Sub
 
         Protected Overrides Sub OnCellMouseClick(e As DataGridViewCellMouseEventArgs)
@@ -612,17 +688,21 @@ Namespace DevExpress.XtraGrid
                 Return
             End If
             Dim gc = _cols(e.ColumnIndex)
-            Dim me2 = New MouseEventArgs(e.Button, e.Clicks, e.X, e.Y, e.Delta)
             Dim r = GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
             Dim gp = _grid.PointToClient(PointToScreen(New Point(r.X + e.X, r.Y + e.Y)))
             Dim ga As New MouseEventArgs(e.Button, e.Clicks, gp.X, gp.Y, e.Delta)
             _view.OnRowClick(New RowClickEventArgs(ga, h))
             _view.OnRowCellClick(New RowCellClickEventArgs(ga, h, gc, _view.GetRowCellValue(h, gc)))
-            If e.Button <> MouseButtons.Left OrElse (ModifierKeys And (Keys.Control Or Keys.Shift)) <> Keys.None Then Return
+            If _mouseHandled OrElse e.Button <> MouseButtons.Left OrElse (ModifierKeys And (Keys.Control Or Keys.Shift)) <> Keys.None Then Return
             If CheckItem(gc) IsNot Nothing Then
                 ToggleCheck(h, gc)
             ElseIf Not _view.OptionsSelection.MultiSelect OrElse (_downHandle = h AndAlso _downColumn Is gc) Then
-                ShowEditorAt(e.RowIndex, e.ColumnIndex, Nothing)
+                If ShowEditorAt(e.RowIndex, e.ColumnIndex, Nothing) Then
+                    ' a click on an editor button (shown in the cell) presses it at once
+                    _editor.PerformLayout()
+                    Dim btn = TryCast(_editor.GetChildAtPoint(New Point(e.X, e.Y)), Button)
+                    If btn IsNot Nothing Then btn.PerformClick()
+                End If
             End If
         End Sub
 
@@ -868,48 +948,65 @@ Namespace DevExpress.XtraGrid
         ' ---------------- painting ----------------
         Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
             MyBase.OnCellPainting(e)
-            If _view Is Nothing OrElse e.Handled Then Return
-            If e.RowIndex = -1 Then
-                If e.ColumnIndex >= 0 Then PaintHeader(e)
-                Return
-            End If
-            If e.ColumnIndex = -1 Then
-                PaintIndicator(e)
-                Return
-            End If
-            If e.RowIndex < _offset Then
-                If CheckItem(_cols(e.ColumnIndex)) IsNot Nothing Then
-                    e.Paint(e.ClipBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border)
-                    e.Handled = True
+            Try
+                If _view Is Nothing OrElse e.Handled Then Return
+                If e.RowIndex = -1 Then
+                    If e.ColumnIndex >= 0 Then PaintHeader(e)
+                    Return
                 End If
-                Return
-            End If
-            Dim h = HandleAt(e.RowIndex)
-            If _view.IsGroupRow(h) Then
-                Using b As New SolidBrush(_view.Appearance.GroupRow.GetBackColor(SystemColors.ControlLight))
-                    e.Graphics.FillRectangle(b, e.CellBounds)
-                End Using
-                e.Graphics.DrawLine(SystemPens.ControlDark, e.CellBounds.Left, e.CellBounds.Bottom - 1, e.CellBounds.Right, e.CellBounds.Bottom - 1)
-                e.Handled = True
-                Return
-            End If
-            Dim gc = _cols(e.ColumnIndex)
-            Dim text = If(TypeOf e.FormattedValue Is String, CStr(e.FormattedValue), "")
-            Dim merge = MergeState(e.RowIndex, gc)
-            If _view.HasCustomDrawCell Then
-                Dim ap As New AppearanceObject()
-                Dim a As New RowCellCustomDrawEventArgs(e.Graphics, e.CellBounds, ap, h, gc, _view.GetRowCellValue(h, gc), text)
-                _view.OnCustomDrawCell(a)
-                If a.Handled Then
+                If e.ColumnIndex = -1 Then
+                    PaintIndicator(e)
+                    Return
+                End If
+                If e.RowIndex < _offset Then
+                    If CheckItem(_cols(e.ColumnIndex)) IsNot Nothing Then
+                        e.Paint(e.ClipBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border)
+                        e.Handled = True
+                    End If
+                    Return
+                End If
+                Dim h = HandleAt(e.RowIndex)
+                If _view.IsGroupRow(h) Then
+                    Using b As New SolidBrush(_view.Appearance.GroupRow.GetBackColor(SystemColors.ControlLight))
+                        e.Graphics.FillRectangle(b, e.CellBounds)
+                    End Using
+                    e.Graphics.DrawLine(SystemPens.ControlDark, e.CellBounds.Left, e.CellBounds.Bottom - 1, e.CellBounds.Right, e.CellBounds.Bottom - 1)
                     e.Handled = True
                     Return
                 End If
-                If ap.Options.UseBackColor OrElse ap.Options.UseForeColor OrElse a.DisplayText <> text Then
-                    PaintCell(e, a.DisplayText, ap, merge)
-                    Return
+                Dim gc = _cols(e.ColumnIndex)
+                Dim text = If(TypeOf e.FormattedValue Is String, CStr(e.FormattedValue), "")
+                Dim merge = MergeState(e.RowIndex, gc)
+                If _view.HasCustomDrawCell Then
+                    Dim ap As New AppearanceObject()
+                    Dim a As New RowCellCustomDrawEventArgs(e.Graphics, e.CellBounds, ap, h, gc, _view.GetRowCellValue(h, gc), text)
+                    _view.OnCustomDrawCell(a)
+                    If a.Handled Then
+                        e.Handled = True
+                        Return
+                    End If
+                    If ap.Options.UseBackColor OrElse ap.Options.UseForeColor OrElse a.DisplayText <> text Then
+                        PaintCell(e, a.DisplayText, ap, merge)
+                        Return
+                    End If
                 End If
-            End If
-            If merge <> 0 Then PaintCell(e, text, Nothing, merge)
+                If merge <> 0 Then PaintCell(e, text, Nothing, merge)
+                Dim be = TryCast(gc.ColumnEdit, RepositoryItemButtonEdit)
+                If be IsNot Nothing AndAlso gc.ShowButtonMode = ShowButtonModeEnum.ShowAlways AndAlso be.Buttons.Count > 0 AndAlso Not TypeOf be Is RepositoryItemPopupBase Then
+                    If Not e.Handled Then e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
+                    Dim x = e.CellBounds.Right - 1
+                    For Each b In be.Buttons.Reverse()
+                        If Not b.Visible Then Continue For
+                        Dim cap = b.GetDisplayCaption()
+                        Dim w = If(b.Width > 0, b.Width, Math.Max(20, TextRenderer.MeasureText(cap, e.CellStyle.Font).Width + 8))
+                        x -= w
+                        ButtonRenderer.DrawButton(e.Graphics, New Rectangle(x, e.CellBounds.Y + 1, w, e.CellBounds.Height - 3), cap, e.CellStyle.Font, False, VisualStyles.PushButtonState.Normal)
+                    Next
+                    e.Handled = True
+                End If
+            Catch ex As Exception
+                ' a handler's error while painting must not break the grid's painting
+            End Try
         End Sub
 
         ''' 0: not merged; bit 1: merged with the row above; bit 2: merged with the row below.
@@ -1014,20 +1111,25 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Sub OnRowPostPaint(e As DataGridViewRowPostPaintEventArgs)
             MyBase.OnRowPostPaint(e)
-            If _view Is Nothing OrElse e.RowIndex < _offset Then Return
-            Dim h = HandleAt(e.RowIndex)
-            If Not _view.IsGroupRow(h) Then Return
-            Dim x0 = If(RowHeadersVisible, RowHeadersWidth, 0)
-            Dim r = New Rectangle(x0, e.RowBounds.Y, Math.Max(0, DisplayRectangle.Width - x0), e.RowBounds.Height)
-            Dim lvl = _view.GetRowLevel(h)
-            Dim box = New Rectangle(r.X + lvl * 16 + 4, r.Y + (r.Height - 9) \ 2, 9, 9)
-            e.Graphics.FillRectangle(Brushes.White, box)
-            e.Graphics.DrawRectangle(SystemPens.ControlDarkDark, box)
-            e.Graphics.DrawLine(SystemPens.ControlText, box.X + 2, box.Y + 4, box.Right - 2, box.Y + 4)
-            If Not _view.GetRowExpanded(h) Then e.Graphics.DrawLine(SystemPens.ControlText, box.X + 4, box.Y + 2, box.X + 4, box.Bottom - 2)
-            Dim tr = New Rectangle(box.Right + 6, r.Y, r.Width - (box.Right + 6 - r.X), r.Height)
-            Dim f = _view.Appearance.GroupRow.GetFont(New Font(Font, FontStyle.Bold))
-            TextRenderer.DrawText(e.Graphics, _view.GroupText(h), f, tr, _view.Appearance.GroupRow.GetForeColor(SystemColors.ControlText), TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.NoPrefix Or TextFormatFlags.EndEllipsis)
+            Try
+                If _view Is Nothing OrElse e.RowIndex < _offset Then Return
+                Dim h = HandleAt(e.RowIndex)
+                If Not _view.IsGroupRow(h) Then Return
+                Dim x0 = If(RowHeadersVisible, RowHeadersWidth, 0)
+                Dim r = New Rectangle(x0, e.RowBounds.Y, Math.Max(0, DisplayRectangle.Width - x0), e.RowBounds.Height)
+                Dim lvl = _view.GetRowLevel(h)
+                Dim box = New Rectangle(r.X + lvl * 16 + 4, r.Y + (r.Height - 9) \ 2, 9, 9)
+                e.Graphics.FillRectangle(Brushes.White, box)
+                e.Graphics.DrawRectangle(SystemPens.ControlDarkDark, box)
+                e.Graphics.DrawLine(SystemPens.ControlText, box.X + 2, box.Y + 4, box.Right - 2, box.Y + 4)
+                If Not _view.GetRowExpanded(h) Then e.Graphics.DrawLine(SystemPens.ControlText, box.X + 4, box.Y + 2, box.X + 4, box.Bottom - 2)
+                Dim tr = New Rectangle(box.Right + 6, r.Y, r.Width - (box.Right + 6 - r.X), r.Height)
+                If _groupFont Is Nothing Then _groupFont = _view.Appearance.GroupRow.GetFont(New Font(If(DefaultCellStyle.Font, Font), FontStyle.Bold))
+            Dim f = _groupFont
+                TextRenderer.DrawText(e.Graphics, _view.GroupText(h), f, tr, _view.Appearance.GroupRow.GetForeColor(SystemColors.ControlText), TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.NoPrefix Or TextFormatFlags.EndEllipsis)
+            Catch ex As Exception
+                ' a handler's error while painting must not break the grid's painting
+            End Try
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
@@ -1092,18 +1194,30 @@ Namespace DevExpress.XtraGrid
             Invalidate()
         End Sub
 
+        ''' Widens columns to their caption and the text of their first rows.
         Friend Sub BestFit(only As GridColumn)
             If _view Is Nothing Then Return
+            FlushLayout()
             _syncing += 1
             Try
-                Dim mode = If(RowCount > 300, DataGridViewAutoSizeColumnMode.DisplayedCells, DataGridViewAutoSizeColumnMode.AllCells)
+                Dim n = Math.Min(_view.DisplayCount(), 500)
                 For i = 0 To _cols.Count - 1
-                    If only IsNot Nothing AndAlso _cols(i) IsNot only Then Continue For
-                    Dim w = Math.Max(Columns(i).GetPreferredWidth(mode, True), Columns(i).MinimumWidth)
-                    _cols(i).SetWidthSilently(w)
+                    Dim gc = _cols(i)
+                    If only IsNot Nothing AndAlso gc IsNot only Then Continue For
+                    Dim hf = If(Columns(i).HeaderCell.Style.Font, If(ColumnHeadersDefaultCellStyle.Font, Font))
+                    Dim cf = If(Columns(i).DefaultCellStyle.Font, If(DefaultCellStyle.Font, Font))
+                    Dim w = TextRenderer.MeasureText(gc.GetCaption(), hf).Width + 22
+                    If CheckItem(gc) Is Nothing Then
+                        For r = 0 To n - 1
+                            Dim h = _view.DisplayToHandle(r)
+                            If _view.IsDataRow(h) Then w = Math.Max(w, TextRenderer.MeasureText(_view.GetRowCellDisplayText(h, gc), cf).Width + 10)
+                        Next
+                    End If
+                    w = Math.Max(w, Columns(i).MinimumWidth)
+                    If gc.MaxWidth > 0 Then w = Math.Min(w, gc.MaxWidth)
+                    gc.SetWidthSilently(w)
                     If Columns(i).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill Then Columns(i).FillWeight = w Else Columns(i).Width = w
                 Next
-            Catch
             Finally
                 _syncing -= 1
             End Try
@@ -1111,6 +1225,7 @@ Namespace DevExpress.XtraGrid
 
         ' ---------------- hit test ----------------
         Friend Sub FillHitInfo(hi As GridHitInfo, gridPoint As Point)
+            FlushLayout()
             Dim p = PointToClient(_grid.PointToScreen(gridPoint))
             Dim ht = HitTest(p.X, p.Y)
             Select Case ht.Type

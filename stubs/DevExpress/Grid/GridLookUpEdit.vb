@@ -38,7 +38,6 @@ Namespace DevExpress.XtraEditors.Repository
             End Set
         End Property
 
-        Public Property PopupFilterMode As Integer
         Public Property AutoComplete As Boolean = True
         Public Property ShowFooter As Boolean = True
         Public Property ViewType As Integer

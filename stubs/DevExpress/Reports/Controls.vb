@@ -11,14 +11,6 @@ Namespace DevExpress.XtraReports.UI
     Public Class XRCheckBox
         Inherits XRLabel
         Public Property Checked As Boolean
-        Public Property CheckState As CheckState
-            Get
-                Return If(Checked, CheckState.Checked, CheckState.Unchecked)
-            End Get
-            Set(value As CheckState)
-                Checked = (value = CheckState.Checked)
-            End Set
-        End Property
     End Class
 
     Public Class XRRichText
@@ -58,14 +50,6 @@ Namespace DevExpress.XtraReports.UI
     Public Class XRPageInfo
         Inherits XRLabel
         Public Property PageInfo As PageInfo = PageInfo.NumberOfTotal
-        Public Property Format As String
-            Get
-                Return TextFormatString
-            End Get
-            Set(value As String)
-                TextFormatString = value
-            End Set
-        End Property
     End Class
 
     Public Class XRLine

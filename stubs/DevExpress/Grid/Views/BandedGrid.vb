@@ -43,7 +43,6 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
         End Property
 
         Public Property BandPanelRowHeight As Integer = -1
-        Public Property MinBandPanelRowCount As Integer = 1
 
         Public Event CustomDrawBandHeader As BandHeaderCustomDrawEventHandler
 
@@ -107,7 +106,6 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
         Private _owner As GridBand
 
         Public Property RowIndex As Integer
-        Public Property ColVIndex As Integer
         Public Property AutoFillDown As Boolean
         Public Property RowCount As Integer = 1
 
@@ -185,11 +183,6 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
     Public Class OptionsBand
         Public Property AllowSize As Boolean = True
         Public Property FixedWidth As Boolean
-        Public Property AllowMove As Boolean = True
-        Public Property AllowPress As Boolean = True
-        Public Property AllowHotTrack As Boolean = True
-        Public Property ShowCaption As Boolean = True
-        Public Property ShowInCustomizationForm As Boolean = True
     End Class
 
     ''' A band: a caption over a run of columns, or over child bands.
@@ -354,11 +347,6 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
             End Get
         End Property
 
-        Public ReadOnly Property VisibleBandCount As Integer
-            Get
-                Return VisibleOrdered().Count
-            End Get
-        End Property
 
         Public Function Add(band As GridBand) As GridBand
             If band.Collection IsNot Nothing Then band.Collection.Remove(band)
@@ -459,11 +447,6 @@ Namespace DevExpress.XtraGrid.Views.BandedGrid
             End Get
         End Property
 
-        Public ReadOnly Property VisibleColumnCount As Integer
-            Get
-                Return VisibleColumns().Count
-            End Get
-        End Property
 
         Public Sub Add(column As BandedGridColumn)
             column.OwnerBand = _band

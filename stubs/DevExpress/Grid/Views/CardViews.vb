@@ -18,10 +18,7 @@ Namespace DevExpress.XtraGrid.Views.Card
 
         Public Property CardCaptionFormat As String = "Record N {0}"
         Public Property MaximumCardRows As Integer = -1
-        Public Property MaximumCardColumns As Integer = -1
         Public Property FocusedCardTopFieldIndex As Integer
-        Public Property CardWidth As Integer = 200
-        Public Property CardInterval As Integer = 10
 
         Public Event CustomDrawCardCaption As CardCaptionCustomDrawEventHandler
 
@@ -82,11 +79,6 @@ Namespace DevExpress.XtraGrid.Views.Card.ViewInfo
         Public Property RowHandle As Integer = GridControl.InvalidRowHandle
         Public Property Column As DevExpress.XtraGrid.Columns.GridColumn
 
-        Public ReadOnly Property InCard As Boolean
-            Get
-                Return RowHandle >= 0
-            End Get
-        End Property
     End Class
 End Namespace
 
@@ -101,7 +93,6 @@ Namespace DevExpress.XtraGrid.Views.Layout
             MyBase.New(grid)
         End Sub
 
-        Public Property CardMinSize As Size
     End Class
 End Namespace
 

@@ -18,7 +18,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Property Name As String = ""
         Public Property Tag As Object
-        Public Property LevelName As String = ""
         Public Property DetailHeight As Integer = 350
         Public Property BorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
         Public Property ViewCaptionHeight As Integer = -1
@@ -99,12 +98,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Event LostFocus As EventHandler
         Public Event DataSourceChanged As EventHandler
 
-        Friend Sub RaiseMouse(kind As Integer, e As MouseEventArgs)
-            Dim a = e
-            If _grid IsNot Nothing Then
-                Dim p = _grid.PointToClient(_grid.Host.PointToScreen(e.Location))
-                a = New MouseEventArgs(e.Button, e.Clicks, p.X, p.Y, e.Delta)
-            End If
+        ''' Raises a mouse event with arguments already in the grid control's coordinates.
+        Friend Sub RaiseMouse(kind As Integer, a As MouseEventArgs)
             Select Case kind
                 Case 0 : RaiseEvent MouseDown(Me, a)
                 Case 1 : RaiseEvent MouseMove(Me, a)
@@ -160,6 +155,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private ReadOnly _unbound As New Dictionary(Of Object, Dictionary(Of String, Object))
         Friend IsLookUpView As Boolean
         Friend Host As GridHost
+        Friend DragSource As DevExpress.XtraGrid.Extensions.ColumnViewDragDropSource
         Private _updateLock As Integer
 
         ' ---- columns, sort, filter ----
@@ -200,30 +196,15 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public ReadOnly Property OptionsPrint As New GridOptionsPrint()
         Public ReadOnly Property OptionsClipboard As New GridOptionsClipboard()
         Public ReadOnly Property OptionsFilter As New GridOptionsFilter()
-        Public ReadOnly Property OptionsNavigation As New GridOptionsNavigation()
-        Public ReadOnly Property OptionsLayout As New GridOptionsLayout()
-        Public ReadOnly Property OptionsHint As New GridOptionsHint()
-        Public ReadOnly Property OptionsEditForm As New GridOptionsEditForm()
         Public ReadOnly Property Appearance As New GridViewAppearances()
-        Public ReadOnly Property AppearancePrint As New GridViewAppearances()
         Public ReadOnly Property GroupSummary As New GridGroupSummaryItemCollection()
-        Public ReadOnly Property FormatConditions As New StyleFormatConditionCollection()
-        Public ReadOnly Property FormatRules As New GridFormatRuleCollection()
         Public Property FocusRectStyle As DrawFocusRectStyle = DrawFocusRectStyle.CellFocus
         Public Property GroupPanelText As String = ""
         Public Property GroupFormat As String = "{0}: [#image]{1} {2}"
-        Public Property NewItemRowText As String = ""
         Public Property FixedLineWidth As Integer = 2
         Public Property IndicatorWidth As Integer = -1
-        Public Property LevelIndent As Integer = -1
-        Public Property PreviewFieldName As String = ""
-        Public Property HorzScrollVisibility As ScrollVisibility
         Public Property VertScrollVisibility As ScrollVisibility
-        Public Property ScrollStyle As Integer
-        Public Property PaintStyleName As String = ""
         Public Property Images As Object
-        Public Property ChildGridLevelName As String = ""
-        Public Property FilterPanelText As String = ""
         Private _rowHeight As Integer = -1
         Private _colPanelHeight As Integer = -1
 
@@ -300,15 +281,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public ReadOnly Property DataController As ColumnView
-            Get
-                Return Me
-            End Get
-        End Property
 
         Friend Sub SetDataSource(src As Object, member As String)
             Dim bl = TryCast(_list, IBindingList)
             If bl IsNot Nothing Then RemoveHandler bl.ListChanged, AddressOf OnListChanged
+            If _table IsNot Nothing Then RemoveHandler _table.ColumnChanged, AddressOf OnColumnChanged
+            _table = Nothing
             _list = Nothing
             _props = Nothing
             Dim ds = TryCast(src, DataSet)
@@ -330,6 +308,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                 _props = ListBindingHelper.GetListItemProperties(_list)
                 bl = TryCast(_list, IBindingList)
                 If bl IsNot Nothing Then AddHandler bl.ListChanged, AddressOf OnListChanged
+                _table = TryCast(_list, DataView)?.Table
+                If _table IsNot Nothing Then AddHandler _table.ColumnChanged, AddressOf OnColumnChanged
                 If _columns.Count = 0 AndAlso OptionsBehavior.AutoPopulateColumns Then PopulateColumns()
             End If
             _unbound.Clear()
@@ -346,6 +326,15 @@ Namespace DevExpress.XtraGrid.Views.Base
             If old <> _focused Then OnFocusedRowChanged(old, _focused)
         End Sub
 
+        ''' Stops listening to the data source (the grid is disposed); raises no events.
+        Friend Sub ReleaseData()
+            Dim bl = TryCast(_list, IBindingList)
+            If bl IsNot Nothing Then RemoveHandler bl.ListChanged, AddressOf OnListChanged
+            If _table IsNot Nothing Then RemoveHandler _table.ColumnChanged, AddressOf OnColumnChanged
+            _table = Nothing
+            Host = Nothing
+        End Sub
+
         Private Function FirstFocusableHandle() As Integer
             Dim d = DisplayCount()
             Return If(d > 0, DisplayToHandle(0), GridControl.InvalidRowHandle)
@@ -354,7 +343,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
             Select Case e.ListChangedType
                 Case ListChangedType.ItemChanged
-                    If _sortInfo.Count = 0 AndAlso String.IsNullOrEmpty(_findText) AndAlso ColumnFilterCount() = 0 Then
+                    Dim field = If(e.PropertyDescriptor IsNot Nothing, e.PropertyDescriptor.Name, _changedField)
+                    _changedField = Nothing
+                    If field IsNot Nothing AndAlso Not AffectsRows(field) Then
                         If Host IsNot Nothing Then Host.Invalidate()
                         Return
                     End If
@@ -364,6 +355,25 @@ Namespace DevExpress.XtraGrid.Views.Base
             _dirty = True
             If Host IsNot Nothing Then Host.PostSync()
         End Sub
+
+        Private _changedField As String
+        Private _table As DataTable
+
+        Private Sub OnColumnChanged(sender As Object, e As DataColumnChangeEventArgs)
+            _changedField = e.Column.ColumnName
+        End Sub
+
+        ''' Whether a change of this field can move, hide or regroup rows (sort, group, filter).
+        Private Function AffectsRows(field As String) As Boolean
+            If Not String.IsNullOrEmpty(_findText) OrElse Not String.IsNullOrEmpty(_filterString) Then Return True
+            For Each si In _sortInfo
+                If String.Equals(si.Column.FieldName, field, StringComparison.OrdinalIgnoreCase) Then Return True
+            Next
+            For Each c In _columns
+                If c.FilterText <> "" AndAlso String.Equals(c.FieldName, field, StringComparison.OrdinalIgnoreCase) Then Return True
+            Next
+            Return False
+        End Function
 
         Public Sub PopulateColumns()
             _columns.Clear()
@@ -954,6 +964,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If Host IsNot Nothing Then Host.Invalidate()
                 Return
             End If
+            _changedField = pd.Name
             Dim drv = TryCast(item, DataRowView)
             If drv IsNot Nothing Then
                 Dim dc = drv.Row.Table.Columns(pd.Name)
@@ -1339,6 +1350,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             SetFocused(h, True)
             _newRow = item
             RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(h))
+            ' the caller fills the new row now; it is added to the data source once that code is done
+            If Host IsNot Nothing AndAlso Host.IsHandleCreated Then
+                Host.BeginInvoke(New MethodInvoker(Sub()
+                                                       If _newRow Is item Then CommitNewRow()
+                                                   End Sub))
+            End If
         End Sub
 
         Public Sub DeleteRow(rowHandle As Integer)
@@ -1895,11 +1912,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        Public ReadOnly Property Criteria As DevExpress.Data.Filtering.CriteriaOperator
-            Get
-                Return _view.ActiveFilterCriteria
-            End Get
-        End Property
 
         Public ReadOnly Property IsEmpty As Boolean
             Get

@@ -3,6 +3,7 @@
 Imports System.ComponentModel
 Imports DevExpress.Utils
 Imports DevExpress.XtraGrid.Columns
+Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraGrid.Views.Base
@@ -88,8 +89,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public ReadOnly Property Value As Object
         Public Property DisplayText As String
         Public ReadOnly Property ListSourceRowIndex As Integer
-        Public ReadOnly Property GroupRowHandle As Integer
-        Public ReadOnly Property IsForGroupRow As Boolean
     End Class
 
     Public Delegate Sub CustomColumnDisplayTextEventHandler(sender As Object, e As CustomColumnDisplayTextEventArgs)
@@ -111,11 +110,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public ReadOnly Property IsGetData As Boolean
         Public ReadOnly Property Row As Object
 
-        Public ReadOnly Property IsSetData As Boolean
-            Get
-                Return Not IsGetData
-            End Get
-        End Property
     End Class
 
     Public Delegate Sub CustomColumnDataEventHandler(sender As Object, e As CustomColumnDataEventArgs)
@@ -343,7 +337,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Me.RowHandle = rowHandle
             Me.Appearance = appearance
             Cache = New DevExpress.Utils.Drawing.GraphicsCache(g)
-            Info = New DevExpress.XtraGrid.Drawing.IndicatorObjectInfoArgs() With {.Bounds = bounds, .IsRowIndicator = rowHandle >= 0}
+            Info = New IndicatorObjectInfoArgs() With {.Bounds = bounds, .IsRowIndicator = rowHandle >= 0}
         End Sub
 
         Public ReadOnly Property Graphics As Graphics
@@ -351,7 +345,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property Bounds As Rectangle
         Public ReadOnly Property RowHandle As Integer
         Public ReadOnly Property Appearance As AppearanceObject
-        Public ReadOnly Property Info As DevExpress.XtraGrid.Drawing.IndicatorObjectInfoArgs
+        Public ReadOnly Property Info As IndicatorObjectInfoArgs
         Public Property Handled As Boolean
     End Class
 
@@ -418,20 +412,36 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Delegate Sub PopupMenuShowingEventHandler(sender As Object, e As PopupMenuShowingEventArgs)
 
+    ''' Where rows dragged over a grid view would go: the row under the pointer, before or after it.
     Public Class DragOverGridEventArgs
         Inherits EventArgs
 
         Public Property Handled As Boolean
         Public Property Cursor As Cursor = Cursors.Default
-        Public Property Action As DragDropEffects
-        Public Property InsertIndicatorLocation As Integer
-        Public Property InsertType As Integer
+        Public Property Action As DevExpress.Utils.DragDrop.DragDropActions
+        Public Property InsertIndicatorLocation As Object
+        Public Property InsertType As DevExpress.Utils.DragDrop.InsertType
         Public Property Source As Object
         Public Property DataRow As Object
+        Public Property HitInfo As ViewInfo.GridHitInfo
 
-        Public Shared Function GetDragOverGridEventArgs(e As Object) As DragOverGridEventArgs
-            Dim d = TryCast(e, DragOverGridEventArgs)
-            Return If(d, New DragOverGridEventArgs())
+        Public Shared Function GetDragOverGridEventArgs(e As DevExpress.Utils.DragDrop.DragOverEventArgs) As DragOverGridEventArgs
+            Dim r As New DragOverGridEventArgs() With {.Action = e.Action, .Source = e.Source}
+            Dim v = TryCast(e.Target, ColumnView)
+            If v Is Nothing OrElse v.GridControl Is Nothing Then Return r
+            Dim pt = v.GridControl.PointToClient(e.Location)
+            Dim hi = v.CalcHitInfo(pt)
+            r.HitInfo = hi
+            If v.IsDataRow(hi.RowHandle) Then
+                r.DataRow = v.GetRow(hi.RowHandle)
+                r.InsertIndicatorLocation = hi.RowHandle
+                r.InsertType = DevExpress.Utils.DragDrop.InsertType.Before
+            Else
+                r.InsertType = DevExpress.Utils.DragDrop.InsertType.After
+                r.InsertIndicatorLocation = v.RowCount - 1
+            End If
+            r.Cursor = If(e.Action = DevExpress.Utils.DragDrop.DragDropActions.None, Cursors.No, Cursors.Default)
+            Return r
         End Function
     End Class
 
@@ -442,9 +452,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             MyBase.New(value)
         End Sub
     End Class
-End Namespace
 
-Namespace DevExpress.XtraGrid.Drawing
     Public Class IndicatorObjectInfoArgs
         Public Property Bounds As Rectangle
         Public Property DisplayText As String = ""

@@ -43,12 +43,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         VisibleAlways
     End Enum
 
-    Public Enum NewItemRowPosition
-        None
-        Top
-        Bottom
-    End Enum
-
     Public Class GridOptionsView
         Private ReadOnly _view As ColumnView
         Private _showAutoFilterRow, _showFooter, _showViewCaption As Boolean
@@ -163,30 +157,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property EnableAppearanceEvenRow As Boolean
         Public Property EnableAppearanceOddRow As Boolean
         Public Property ShowHorizontalLines As DefaultBoolean = DefaultBoolean.Default
-        Public Property ShowVerticalLines As DefaultBoolean = DefaultBoolean.Default
         Public Property ShowFilterPanelMode As ShowFilterPanelMode
         Public Property GroupFooterShowMode As GroupFooterShowMode = GroupFooterShowMode.VisibleIfExpanded
         Public Property ShowGroupPanelColumnsAsSingleRow As Boolean
         Public Property HeaderFilterButtonShowMode As Integer
         Public Property WaitAnimationOptions As Integer
-        Public Property ShowDetailButtons As Boolean = True
-        Public Property ShowPreview As Boolean
-        Public Property ShowButtonMode As ShowButtonModeEnum
-        Public Property NewItemRowPosition As NewItemRowPosition
-        Public Property ShowEmptyFilterRow As Boolean = True
-        Public Property AnimationType As Integer
-        Public Property ShowChildrenInGroupPanel As Boolean
-        Public Property ShowGroupExpandCollapseButtons As Boolean = True
-        Public Property AllowHtmlDrawHeaders As Boolean
-        Public Property AllowHtmlDrawGroups As Boolean = True
-        Public Property BestFitMaxRowCount As Integer = -1
-        Public Property ShowLines As Boolean = True
-        Public Property ShowCardCaption As Boolean = True
-        Public Property ShowQuickCustomizeButton As Boolean = True
-        Public Property ShowCardExpandButton As Boolean = True
-        Public Property ShowFieldCaptions As Boolean = True
-        Public Property ShowHeaderPanel As Boolean = True
-        Public Property ShowColumnHeadersInBands As Boolean = True
     End Class
 
     Public Class GridOptionsBehavior
@@ -223,21 +198,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property AllowPixelScrolling As DefaultBoolean = DefaultBoolean.Default
         Public Property AllowFixedGroups As DefaultBoolean = DefaultBoolean.Default
         Public Property AutoPopulateColumns As Boolean = True
-        Public Property AllowAddRows As DefaultBoolean = DefaultBoolean.Default
-        Public Property AllowDeleteRows As DefaultBoolean = DefaultBoolean.Default
-        Public Property AutoSelectAllInEditor As Boolean = True
-        Public Property EditorShowMode As Integer
-        Public Property ImmediateUpdateRowPosition As Boolean = True
-        Public Property AllowIncrementalSearch As Boolean
-        Public Property AutoUpdateTotalSummary As Boolean = True
-        Public Property CopyToClipboardWithColumnHeaders As Boolean = True
-        Public Property KeepFocusedRowOnUpdate As Boolean = True
-        Public Property AllowPartialGroups As DefaultBoolean = DefaultBoolean.Default
-        Public Property FocusLeaveOnTab As Boolean
-        Public Property AllowSortAnimation As DefaultBoolean = DefaultBoolean.Default
-        Public Property SmartVertScrollBar As Boolean = True
-        Public Property AutoFocusNewCard As Boolean
-        Public Property AllowRuntimeCustomization As Boolean = True
     End Class
 
     Public Class GridOptionsSelection
@@ -271,40 +231,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Property EnableAppearanceFocusedCell As Boolean = True
         Public Property EnableAppearanceFocusedRow As Boolean = True
-        Public Property EnableAppearanceHideSelection As Boolean = True
         Public Property EnableAppearanceHotTrackedRow As DefaultBoolean = DefaultBoolean.Default
-        Public Property InvertSelection As Boolean
-        Public Property UseIndicatorForSelection As Boolean = True
-        Public Property ShowCheckBoxSelectorInColumnHeader As DefaultBoolean = DefaultBoolean.Default
-        Public Property CheckBoxSelectorColumnWidth As Integer
-        Public Property ResetSelectionClickOutsideCheckboxSelector As Boolean
     End Class
 
     Public Class GridOptionsCustomization
         Public Property AllowSort As Boolean = True
-        Public Property AllowFilter As Boolean = True
-        Public Property AllowGroup As Boolean = True
-        Public Property AllowColumnMoving As Boolean = True
-        Public Property AllowColumnResizing As Boolean = True
         Public Property AllowRowSizing As Boolean
-        Public Property AllowQuickHideColumns As Boolean = True
         Public Property AllowMergedGrouping As DefaultBoolean = DefaultBoolean.Default
-        Public Property AllowBandMoving As Boolean = True
-        Public Property AllowBandResizing As Boolean = True
-        Public Property AllowChangeColumnParent As Boolean
-        Public Property AllowChangeBandParent As Boolean
-        Public Property ShowBandsInCustomizationForm As Boolean = True
-        Public Property AllowHotTrackFields As Boolean = True
     End Class
 
     Public Class GridOptionsDetail
         Public Property DetailMode As DetailMode
         Public Property EnableMasterViewMode As Boolean = True
         Public Property AllowExpandEmptyDetails As Boolean
-        Public Property ShowDetailTabs As Boolean = True
-        Public Property SmartDetailExpand As Boolean = True
-        Public Property AllowZoomDetail As Boolean = True
-        Public Property AllowOnlyOneMasterRowExpanded As Boolean
     End Class
 
     Public Class GridOptionsMenu
@@ -313,12 +252,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property EnableGroupPanelMenu As Boolean = True
         Public Property ShowGroupSummaryEditorItem As Boolean
         Public Property ShowFooterItem As Boolean
-        Public Property ShowAutoFilterRowItem As Boolean = True
-        Public Property ShowDateTimeGroupIntervalItems As Boolean = True
-        Public Property ShowGroupSortSummaryItems As Boolean = True
-        Public Property ShowAddNewSummaryItem As DefaultBoolean = DefaultBoolean.Default
-        Public Property ShowSplitItem As Boolean = True
-        Public Property ShowConditionalFormattingItem As Boolean
     End Class
 
     Public Class GridOptionsFind
@@ -327,82 +260,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property FindNullPrompt As String = ""
         Public Property SearchInPreview As Boolean
         Public Property FindDelay As Integer = 1000
-        Public Property FindMode As Integer
-        Public Property ShowCloseButton As Boolean = True
-        Public Property ShowFindButton As Boolean = True
-        Public Property ShowClearButton As Boolean = True
-        Public Property HighlightFindResults As Boolean = True
-        Public Property FindFilterColumns As String = "*"
-        Public Property Behavior As Integer
-        Public Property Condition As Integer
     End Class
 
     Public Class GridOptionsPrint
         Public Property EnableAppearanceEvenRow As Boolean
         Public Property EnableAppearanceOddRow As Boolean
-        Public Property PrintHeader As Boolean = True
-        Public Property PrintFooter As Boolean = True
-        Public Property PrintGroupFooter As Boolean = True
-        Public Property PrintHorzLines As Boolean = True
-        Public Property PrintVertLines As Boolean = True
-        Public Property AutoWidth As Boolean = True
-        Public Property UsePrintStyles As Boolean = True
-        Public Property ExpandAllGroups As Boolean = True
-        Public Property PrintDetails As Boolean
-        Public Property PrintSelectedRowsOnly As Boolean
-        Public Property PrintBandHeader As Boolean = True
-        Public Property PrintFilterInfo As Boolean
-        Public Property AllowMultilineHeaders As Boolean
     End Class
 
     Public Class GridOptionsClipboard
         Public Property AllowCopy As DefaultBoolean = DefaultBoolean.Default
         Public Property CopyColumnHeaders As DefaultBoolean = DefaultBoolean.Default
-        Public Property AllowExcelFormat As DefaultBoolean = DefaultBoolean.Default
-        Public Property ClipboardMode As Integer
-        Public Property PasteMode As Integer
     End Class
 
     Public Class GridOptionsFilter
-        Public Property AllowFilterEditor As Boolean = True
-        Public Property AllowColumnMRUFilterList As Boolean = True
-        Public Property AllowMRUFilterList As Boolean = True
-        Public Property ShowAllTableValuesInFilterPopup As Boolean
-        Public Property ColumnFilterPopupMode As Integer
-        Public Property DefaultFilterEditorView As Integer
-        Public Property UseNewCustomFilterDialog As Boolean
-        Public Property AllowFilterIncrementalSearch As Boolean = True
-        Public Property FilterEditorUseMenuForOperandsAndOperators As Boolean = True
-        Public Property InHeaderSearchMode As Integer
-    End Class
-
-    Public Class GridOptionsNavigation
-        Public Property AutoFocusNewRow As Boolean
-        Public Property AutoMoveRowFocus As Boolean = True
-        Public Property EnterMoveNextColumn As Boolean
-        Public Property UseTabKey As Boolean = True
-        Public Property UseOfficePageNavigation As Boolean = True
-    End Class
-
-    Public Class GridOptionsLayout
-        Public Property StoreAllOptions As Boolean
-        Public Property StoreAppearance As Boolean
-        Public Property StoreDataSettings As Boolean = True
-        Public Property StoreVisualOptions As Boolean = True
-    End Class
-
-    Public Class GridOptionsHint
-        Public Property ShowCellHints As Boolean = True
-        Public Property ShowColumnHeaderHints As Boolean = True
-        Public Property ShowFooterHints As Boolean = True
-        Public Property ShowBandHeaderHints As Boolean = True
-    End Class
-
-    Public Class GridOptionsEditForm
-        Public Property ShowOnDoubleClick As DefaultBoolean = DefaultBoolean.Default
-        Public Property ShowOnEnterKey As DefaultBoolean = DefaultBoolean.Default
-        Public Property ShowOnF2Key As DefaultBoolean = DefaultBoolean.Default
-        Public Property ActionOnModifiedRowChange As Integer
     End Class
 
     ''' Appearances of a view's elements.
@@ -432,19 +302,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property VertLine As New AppearanceObject()
         Public ReadOnly Property HorzLine As New AppearanceObject()
         Public ReadOnly Property RowSeparator As New AppearanceObject()
-        Public ReadOnly Property TopNewRow As New AppearanceObject()
-        Public ReadOnly Property SelectedCardCaption As New AppearanceObject()
-        Public ReadOnly Property CardCaption As New AppearanceObject()
-        Public ReadOnly Property FocusedCardCaption As New AppearanceObject()
         Public ReadOnly Property Card As New AppearanceObject()
-        Public ReadOnly Property FieldCaption As New AppearanceObject()
-        Public ReadOnly Property FieldValue As New AppearanceObject()
-        Public ReadOnly Property HeaderPanelBackground As New AppearanceObject()
-        Public ReadOnly Property DetailTip As New AppearanceObject()
-        Public ReadOnly Property CustomizationFormHint As New AppearanceObject()
-        Public ReadOnly Property DetailTipFocus As New AppearanceObject()
-        Public ReadOnly Property BandPanelBackground As New AppearanceObject()
-        Public ReadOnly Property HotTrackedRow As New AppearanceObject()
     End Class
 End Namespace
 
@@ -516,12 +374,6 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
             End Get
         End Property
 
-        Public ReadOnly Property InBandPanel As Boolean
-            Get
-                Return HitTest = GridHitTest.Band OrElse HitTest = GridHitTest.BandPanel
-            End Get
-        End Property
-
         Public ReadOnly Property IsValid As Boolean
             Get
                 Return HitTest <> GridHitTest.None
@@ -578,7 +430,6 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Public Property ShowInGroupColumnFooter As GridColumn
-        Public Property ShowInGroupColumnFooterName As String = ""
     End Class
 
     Public Class GridGroupSummaryItemCollection
@@ -623,45 +474,6 @@ Namespace DevExpress.XtraGrid
         End Function
     End Class
 
-    ''' Conditional formats: kept; the grid applies those whose condition is Equal/Expression through RowCellStyle.
-    Public Class StyleFormatCondition
-        Public Property Appearance As New AppearanceObject()
-        Public Property Column As GridColumn
-        Public Property Condition As Integer
-        Public Property Value1 As Object
-        Public Property Value2 As Object
-        Public Property Expression As String = ""
-        Public Property ApplyToRow As Boolean
-        Public Property Enabled As Boolean = True
-    End Class
-
-    Public Class StyleFormatConditionCollection
-        Inherits System.Collections.ObjectModel.Collection(Of StyleFormatCondition)
-
-        Public Sub AddRange(items As StyleFormatCondition())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
-    End Class
-
-    Public Class GridFormatRule
-        Public Property Column As GridColumn
-        Public Property Name As String = ""
-        Public Property ApplyToRow As Boolean
-        Public Property Rule As Object
-        Public Property Enabled As Boolean = True
-    End Class
-
-    Public Class GridFormatRuleCollection
-        Inherits System.Collections.ObjectModel.Collection(Of GridFormatRule)
-
-        Public Sub AddRange(items As GridFormatRule())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
-    End Class
 End Namespace
 
 Namespace DevExpress.XtraGrid.Menu
@@ -683,6 +495,18 @@ Namespace DevExpress.XtraGrid.Localization
         Public Shared Property Active As GridLocalizer = New GridLocalizer()
 
         Public Overridable Function GetLocalizedString(id As GridStringId) As String
+            Select Case id
+                Case GridStringId.MenuColumnSortAscending : Return "Sort Ascending"
+                Case GridStringId.MenuColumnSortDescending : Return "Sort Descending"
+                Case GridStringId.MenuColumnClearSorting : Return "Clear Sorting"
+                Case GridStringId.MenuColumnGroup : Return "Group By This Column"
+                Case GridStringId.MenuColumnUnGroup : Return "Ungroup"
+                Case GridStringId.MenuColumnBestFit : Return "Best Fit"
+                Case GridStringId.MenuColumnAutoFilterRowShow : Return "Show Auto Filter Row"
+                Case GridStringId.MenuColumnAutoFilterRowHide : Return "Hide Auto Filter Row"
+                Case GridStringId.MenuColumnFindFilterShow : Return "Show Find Panel"
+                Case GridStringId.MenuColumnFindFilterHide : Return "Hide Find Panel"
+            End Select
             Return id.ToString()
         End Function
     End Class

@@ -39,28 +39,15 @@ Namespace DevExpress.Data
         Inherits EventArgs
         Public Property SummaryProcess As CustomSummaryProcess
         Public Property TotalValue As Object
-        Public Property TotalValueReady As Boolean
         Public Property FieldValue As Object
         Public Property RowHandle As Integer
         Public Property Item As Object
-        Public Property GroupRowHandle As Integer
-        Public Property GroupLevel As Integer
         Public Property Row As Object
         Public Sub New()
         End Sub
         Public Sub New(process As CustomSummaryProcess, rowHandle As Integer, fieldValue As Object, item As Object, row As Object)
             SummaryProcess = process : Me.RowHandle = rowHandle : Me.FieldValue = fieldValue : Me.Item = item : Me.Row = row
         End Sub
-        Public ReadOnly Property IsTotalSummary As Boolean
-            Get
-                Return GroupLevel < 0
-            End Get
-        End Property
-        Public ReadOnly Property IsGroupSummary As Boolean
-            Get
-                Return GroupLevel >= 0
-            End Get
-        End Property
     End Class
 
     Public Delegate Sub CustomSummaryEventHandler(sender As Object, e As CustomSummaryEventArgs)

@@ -53,7 +53,6 @@ Namespace DevExpress.XtraEditors
         Public Property ErrorText As String = ""
         Public Property IsModified As Boolean
         Public Property EnterMoveNextControl As Boolean
-        Public ReadOnly Property OldEditValue As Object
         Public Event EditValueChanged As EventHandler
         Public Event EditValueChanging As ChangingEventHandler
         Public Event CustomDisplayText As CustomDisplayTextEventHandler
@@ -95,6 +94,15 @@ Namespace DevExpress.XtraEditors
             mProps = item
             HookProperties()
             OnPropertiesChanged()
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then
+                RemoveHandler mProps.PropertiesChanged, AddressOf PropertiesChangedHandler
+                RemoveHandler mProps.CustomDisplayText, AddressOf ItemCustomDisplayText
+                If mProps.OwnerEdit Is Me Then mProps.OwnerEdit = Nothing
+            End If
+            MyBase.Dispose(disposing)
         End Sub
 
         Private Sub PropertiesChangedHandler(sender As Object, e As EventArgs)
@@ -143,11 +151,6 @@ Namespace DevExpress.XtraEditors
             If mInner IsNot Nothing AndAlso mInner.CanFocus Then mInner.Focus()
         End Sub
 
-        Public ReadOnly Property EditorContainsFocus As Boolean
-            Get
-                Return ContainsFocus
-            End Get
-        End Property
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             MyBase.OnKeyDown(e)
@@ -222,7 +225,6 @@ Namespace DevExpress.XtraEditors
                 UpdateDisplay()
                 Return False
             End If
-            _OldEditValue = mEditValue
             mEditValue = e.NewValue
             IsModified = True
             UpdateDisplay()
@@ -274,9 +276,6 @@ Namespace DevExpress.XtraEditors
             Return Not e.Cancel
         End Function
 
-        Public Overridable Sub SendKey(e As KeyEventArgs)
-            OnKeyDown(e)
-        End Sub
 
         <Browsable(False)>
         Public Property [ReadOnly] As Boolean
@@ -304,12 +303,12 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             Box = New TextBox With {.BorderStyle = BorderStyle.FixedSingle}
-            If TypeOf Me Is MemoEdit Then Box.Multiline = True
             Controls.Add(Box)
             InnerControl = Box
             AddHandler Box.TextChanged, AddressOf BoxTextChanged
             AddHandler Box.Enter, Sub() ShowNullText(False)
             AddHandler Box.Leave, Sub() BoxLeave()
+            AddHandler Box.KeyPress, AddressOf MaskKeyPress
             OnPropertiesChanged()
         End Sub
 
@@ -333,6 +332,7 @@ Namespace DevExpress.XtraEditors
             End If
             Box.ReadOnly = MyBase.Properties.ReadOnly OrElse IsTextReadOnly()
             Dim ap = MyBase.Properties.Appearance
+            If Box.ReadOnly AndAlso Not MyBase.Properties.ReadOnly AndAlso Not ap.Options.UseBackColor Then Box.BackColor = SystemColors.Window
             If ap.Options.UseTextOptions Then
                 Box.TextAlign = If(ap.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center, HorizontalAlignment.Center,
                                    If(ap.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far, HorizontalAlignment.Right, HorizontalAlignment.Left))
@@ -352,6 +352,20 @@ Namespace DevExpress.XtraEditors
         ''' <summary>The user changed the text: by default the text becomes the EditValue.</summary>
         Protected Overridable Sub OnTextTyped(text As String)
             ChangeEditValue(text)
+        End Sub
+
+        ''' <summary>A Simple mask lets through only the characters that fit; literals are put in as the user types.</summary>
+        Private Sub MaskKeyPress(sender As Object, e As KeyPressEventArgs)
+            Dim p = TryCast(MyBase.Properties, RepositoryItemTextEdit)
+            If p Is Nothing OrElse p.Mask.MaskType <> DevExpress.XtraEditors.Mask.MaskType.Simple OrElse p.Mask.EditMask = "" OrElse Char.IsControl(e.KeyChar) Then Return
+            Dim pos = Box.SelectionStart
+            Dim lit = ""
+            While p.Mask.IsLiteral(pos + lit.Length) AndAlso Not p.Mask.FitsSimple(pos + lit.Length, e.KeyChar)
+                lit &= p.Mask.EditMask(pos + lit.Length)
+            End While
+            e.Handled = True
+            If Not p.Mask.FitsSimple(pos + lit.Length, e.KeyChar) Then Return
+            Box.SelectedText = lit & e.KeyChar
         End Sub
 
         Private Sub BoxLeave()
@@ -445,12 +459,6 @@ Namespace DevExpress.XtraEditors
                 Box.SelectedText = value
             End Set
         End Property
-        Public Sub DeselectAll()
-            Box.SelectionLength = 0
-        End Sub
-        Public Sub ScrollToCaret()
-            Box.ScrollToCaret()
-        End Sub
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             MyBase.OnKeyDown(e)
@@ -471,8 +479,7 @@ Namespace DevExpress.XtraEditors
             MyBase.OnLayout(e)
             If Box Is Nothing Then Return
             Dim pad = GetButtonArea()
-            Dim h = If(Box.Multiline, ClientSize.Height, Math.Min(ClientSize.Height, Math.Max(Box.PreferredHeight, ClientSize.Height)))
-            Box.SetBounds(pad.Left, 0, Math.Max(0, ClientSize.Width - pad.Left - pad.Right), h)
+            Box.SetBounds(pad.Left, 0, Math.Max(0, ClientSize.Width - pad.Left - pad.Right), ClientSize.Height)
         End Sub
     End Class
 
@@ -504,9 +511,6 @@ Namespace DevExpress.XtraEditors
                 Return Box.Lines
             End Get
         End Property
-        Public Sub AppendText(t As String)
-            EditValue = Text & t
-        End Sub
         Protected Overrides ReadOnly Property DefaultSize As Size
             Get
                 Return New Size(100, 96)
@@ -562,7 +566,11 @@ Namespace DevExpress.XtraEditors
                     Dim eb = b
                     Dim btn As New Button With {.TabStop = False, .FlatStyle = FlatStyle.Flat, .Margin = Padding.Empty, .Padding = Padding.Empty, .Tag = eb}
                     btn.FlatAppearance.BorderColor = SystemColors.ControlDark
-                    AddHandler btn.Click, Sub() PerformButtonClick(eb)
+                    ' a mouse click on a button is also a click on the editor (Click handlers act on it)
+                    AddHandler btn.Click, Sub()
+                                              PerformButtonClick(eb)
+                                              OnClick(EventArgs.Empty)
+                                          End Sub
                     mButtonControls.Add(btn)
                     Controls.Add(btn)
                 Next

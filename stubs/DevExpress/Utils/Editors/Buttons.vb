@@ -20,7 +20,6 @@ Namespace DevExpress.XtraEditors
         Public Property SvgImage As Svg.SvgImage
         Public Property Location As ImageLocation
         Public Property ImageToTextAlignment As ImageAlignToText
-        Public Property ImageToTextIndent As Integer = -1
         Friend Sub New(owner As SimpleButton)
             mOwner = owner
         End Sub
@@ -63,17 +62,12 @@ Namespace DevExpress.XtraEditors
     Public Class SimpleButton
         Inherits Button
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property AppearanceHovered As New AppearanceObject
-        Public ReadOnly Property AppearancePressed As New AppearanceObject
         Public ReadOnly Property AppearanceDisabled As New AppearanceObject
         Public ReadOnly Property ImageOptions As SimpleButtonImageOptions
         Public Property ToolTip As String = ""
-        Public Property ToolTipTitle As String = ""
         Public Property ButtonStyle As BorderStyles
         Public Property StyleController As Object
         Public Property AllowFocus As Boolean = True
-        Public Property ShowFocusRectangle As DefaultBoolean
-        Public Property AutoWidthInLayoutControl As Boolean
         Private mTip As ToolTip
 
         Public Sub New()
@@ -198,7 +192,6 @@ Namespace DevExpress.XtraEditors
         Inherits Label
         Public ReadOnly Property Appearance As New AppearanceObject
         Public Property AutoSizeMode As LabelAutoSizeMode
-        Public Property LineVisible As Boolean
         Public Property StyleController As Object
         Public Sub New()
             AddHandler Appearance.Changed, Sub() ApplyAppearance()

@@ -22,7 +22,6 @@ Namespace DevExpress.XtraEditors
         Inherits Form
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel(Me)
-        Public Property ShowMdiChildCaptionInParentTitle As Boolean
         Protected Overrides Sub OnLoad(e As EventArgs)
             Appearance.ApplyTo(Me)
             MyBase.OnLoad(e)
@@ -48,6 +47,7 @@ Namespace DevExpress.XtraEditors
         Private mBorder As BorderStyles
         Public Sub New()
             AddHandler Appearance.Changed, Sub() Appearance.ApplyTo(Me)
+            BorderStyle = BorderStyles.Default
         End Sub
         Public Shadows Property BorderStyle As BorderStyles
             Get
@@ -75,8 +75,6 @@ Namespace DevExpress.XtraEditors
         Inherits PanelControl
         Public ReadOnly Property AppearanceCaption As New AppearanceObject
         Public Property ShowCaption As Boolean = True
-        Public Property CaptionLocation As Locations
-        Public Property GroupStyle As Integer
         Public Sub New()
             MyBase.BorderStyle = BorderStyles.Simple
             AddHandler AppearanceCaption.Changed, Sub() UpdateCaptionHeight()
@@ -117,14 +115,15 @@ Namespace DevExpress.XtraEditors
 
     Public Class SidePanel
         Inherits PanelControl
-        Public Property AllowResize As Boolean = True
+        Public Sub New()
+            BorderStyle = BorderStyles.NoBorder
+        End Sub
     End Class
 
     Public Class XtraScrollableControl
         Inherits ScrollableControl
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel(Me)
-        Public Property FireScrollEventOnMouseWheel As Boolean
         Public Sub New()
             AutoScroll = True
         End Sub
@@ -176,7 +175,6 @@ Namespace DevExpress.XtraEditors
         Public Property IsSplitterFixed As Boolean
         Public Property SplitterWidth As Integer = 5
         Public Event SplitterPositionChanged As EventHandler
-        Public Event SplitGroupPanelCollapsed As EventHandler
         Private mHorizontal As Boolean = True
         Private mPos As Integer = 100
         Private mVisibility As SplitPanelVisibility
@@ -231,15 +229,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Property Collapsed As Boolean
-            Get
-                Return mVisibility <> SplitPanelVisibility.Both
-            End Get
-            Set(value As Boolean)
-                PanelVisibility = If(value, If(mFixed = SplitFixedPanel.Panel2, SplitPanelVisibility.Panel1, SplitPanelVisibility.Panel2), SplitPanelVisibility.Both)
-                RaiseEvent SplitGroupPanelCollapsed(Me, EventArgs.Empty)
-            End Set
-        End Property
 
         Private ReadOnly Property Length As Integer
             Get

@@ -236,11 +236,6 @@ Namespace DevExpress.XtraEditors.Controls
                 Return Me.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
             End Get
         End Property
-        Public ReadOnly Property VisibleCount As Integer
-            Get
-                Return Enumerable.Count(Me, Function(c) c.Visible)
-            End Get
-        End Property
     End Class
 
     ''' <summary>An item of a CheckedComboBoxEdit or CheckedListBoxControl.</summary>

@@ -83,7 +83,7 @@ Namespace DevExpress.XtraEditors
             mPopup.Location = pt
             AddHandler mPopup.Deactivate, Sub() ClosePopupLater()
             AddHandler mPopup.KeyDown, AddressOf PopupKeys
-            mPopup.Show(FindForm())
+            mPopup.Show(TryCast(TopLevelControl, Form))
             RaiseEvent Popup(Me, EventArgs.Empty)
             p.RaisePopup(Me)
         End Sub
@@ -92,7 +92,7 @@ Namespace DevExpress.XtraEditors
         Private Sub ClosePopupLater()
             If Not IsHandleCreated Then ClosePopup() : Return
             BeginInvoke(New MethodInvoker(Sub()
-                                              If Form.ActiveForm Is FindForm() AndAlso ContainsFocus Then Return
+                                              If Form.ActiveForm Is TopLevelControl AndAlso ContainsFocus Then Return
                                               ClosePopup()
                                           End Sub))
         End Sub
@@ -106,9 +106,6 @@ Namespace DevExpress.XtraEditors
             RaiseEvent CloseUp(Me, EventArgs.Empty)
             DirectCast(MyBase.Properties, RepositoryItemPopupBase).RaiseCloseUp(Me)
             RaiseEvent Closed(Me, EventArgs.Empty)
-        End Sub
-        Public Sub CancelPopup()
-            ClosePopup()
         End Sub
 
         ''' <summary>Called with the drop-down content before the drop-down closes (editors commit their choice here).</summary>
@@ -495,15 +492,6 @@ Namespace DevExpress.XtraEditors
             If Not e.Cancel Then Properties.CheckByValue(e.NewValue)
         End Sub
 
-        Public Sub CheckAll()
-            For Each it In Properties.Items
-                If it.Enabled Then it.Checked = True
-            Next
-            RefreshEditValue()
-        End Sub
-        Public Sub SetEditValueFromItems()
-            RefreshEditValue()
-        End Sub
         Private Sub RefreshEditValue()
             ChangeEditValue(Properties.JoinValues(Properties.Items.GetCheckedValues()))
         End Sub

@@ -16,10 +16,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property Tag As Object
         Public Property AutoHeight As Boolean = True
         Public Property BorderStyle As BorderStyles
-        Public Property AllowFocused As Boolean = True
         Public Property Padding As Padding
-        Public Property AccessibleName As String
-        Public Property ExportMode As Integer
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property AppearanceDisabled As New AppearanceObject
         Public ReadOnly Property AppearanceFocused As New AppearanceObject
@@ -208,9 +205,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property UseSystemPasswordChar As Boolean
         Public Property MaxLength As Integer
         Public Property CharacterCasing As CharacterCasing
-        Public Property ValidateOnEnterKey As Boolean
-        Public Property AllowNullInput As DefaultBoolean = DefaultBoolean.Default
-        Public Property EditValueChangedFiringMode As Integer
         Protected Overrides Function CreateEditorCore() As BaseEdit
             Return New TextEdit()
         End Function
@@ -235,7 +229,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property WordWrap As Boolean = True
         Public Property AcceptsReturn As Boolean = True
         Public Property AcceptsTab As Boolean
-        Public Property LinesCount As Integer
         Public Overrides ReadOnly Property EditorTypeName As String
             Get
                 Return "MemoEdit"
@@ -295,9 +288,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property PopupFormMinSize As Size
         Public Property PopupFormSize As Size
         Public Property PopupSizeable As Boolean = True
-        Public Property ShowPopupShadow As Boolean = True
         Public Property ImmediatePopup As Boolean
-        Public Property CloseOnOuterMouseClick As Boolean = True
         Public Property ShowDropDown As Integer
         Public Event Popup As EventHandler
         Public Event QueryPopUp As CancelEventHandler
@@ -325,8 +316,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property DropDownRows As Integer = 7
         Public Property PopupWidth As Integer
         Public Property AutoSearchColumnIndex As Integer
-        Public Property CaseSensitiveSearch As Boolean
-        Public Property ProcessNewValue As Integer
 
         Public Property DataSource As Object
             Get
@@ -437,14 +426,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Function GetKeyValue(rowIndex As Integer) As Object
             Return GetDataSourceValue(mValueMember, rowIndex)
         End Function
-        Public Function GetKeyValueByDisplayText(displayText As String) As Object
-            Dim r = GetDataSourceRowByDisplayValue(displayText)
-            Return If(r Is Nothing, Nothing, GetRowFieldValue(r, mValueMember))
-        End Function
-        Public Function GetDisplayValueByKeyValue(keyValue As Object) As Object
-            Dim r = GetDataSourceRowByKeyValue(keyValue)
-            Return If(r Is Nothing, Nothing, GetRowFieldValue(r, mDisplayMember))
-        End Function
 
         Protected Overrides Function GetDisplayTextCore(editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return ""
@@ -470,9 +451,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property ShowFooter As Boolean = True
         Public Property ShowLines As Boolean = True
         Public Property HotTrackItems As Boolean = True
-        Public Property HighlightedItemStyle As Integer
-        Public Property SortColumnIndex As Integer
-        Public Property HeaderClickMode As Integer
         Public ReadOnly Property AppearanceDropDown As New AppearanceObject
         Public ReadOnly Property AppearanceDropDownHeader As New AppearanceObject
         Public Event CustomColumnDisplayText As CustomDisplayTextEventHandler
@@ -531,7 +509,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Items As New ComboBoxItemCollection
         Public Property DropDownRows As Integer = 7
         Public Property Sorted As Boolean
-        Public Property CycleOnDblClick As Boolean = True
         Public Event SelectedIndexChanged As EventHandler
         Public Event SelectedValueChanged As EventHandler
         Public Sub New()
@@ -564,8 +541,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property SelectAllItemCaption As String = "(Select All)"
         Public Property DropDownRows As Integer = 7
         Public Property AllowMultiSelect As Boolean = True
-        Public Property ShowButtons As Boolean = True
-        Public Property IncrementalSearch As Boolean
         Public Event ItemCheck As ItemCheckEventHandler
         Public Overrides ReadOnly Property EditorTypeName As String
             Get
@@ -619,9 +594,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Function GetItems() As CheckedListBoxItemCollection
             Return Items
         End Function
-        Public Function GetCheckedItems() As Object
-            Return JoinValues(Items.GetCheckedValues())
-        End Function
 
         Friend Function JoinValues(values As IEnumerable(Of Object)) As String
             Return String.Join(SeparatorChar & " ", values.Select(Function(v) Convert.ToString(v)))
@@ -656,10 +628,7 @@ Namespace DevExpress.XtraEditors.Repository
         Private mCaption As String = ""
         Public Property ValueChecked As Object = True
         Public Property ValueUnchecked As Object = False
-        Public Property ValueGrayed As Object
-        Public Property AllowGrayed As Boolean
         Public Property GlyphAlignment As HorzAlignment
-        Public Property CheckStyle As Integer
         Public Event CheckedChanged As EventHandler
         Public Event CheckStateChanged As EventHandler
         Public Property Caption As String
@@ -728,6 +697,9 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemSpinEdit
         Inherits RepositoryItemButtonEdit
+        Public Sub New()
+            Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
+        End Sub
         Public Property IsFloatValue As Boolean = True
         Public Property MinValue As Decimal
         Public Property MaxValue As Decimal
@@ -763,11 +735,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemPopupBase
         Public Property MinValue As Date
         Public Property MaxValue As Date
-        Public Property ShowClear As Boolean = True
-        Public Property ShowToday As Boolean = True
-        Public Property VistaDisplayMode As DefaultBoolean
-        Public Property VistaEditTime As DefaultBoolean
-        Public Property CalendarView As Integer
         Public ReadOnly Property CalendarTimeProperties As New RepositoryItemTimeEdit
         Public Sub New()
             DisplayFormat.FormatType = FormatType.DateTime : DisplayFormat.FormatString = "d"

@@ -82,9 +82,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Separators As New List(Of String)
         Public Property EditValueSeparatorChar As Char = ","c
         Public Property DropDownRowCount As Integer = 7
-        Public Property EditMode As Integer
         Public Property ShowDropDown As Boolean = True
-        Public Property MaxExpandLines As Integer
         Protected Overrides Function CreateEditorCore() As BaseEdit
             Return New TokenEdit()
         End Function

@@ -47,9 +47,6 @@ Namespace DevExpress.XtraLayout
         Public Property Control As Control
         Public Property SizeConstraintsType As SizeConstraintsType
         Public Property MinSize As Size
-        Public Property MaxSize As Size
-        Public Property ControlAlignment As ContentAlignment
-        Public Property TextAlignMode As Integer
         Public Property Padding As Padding
     End Class
 
@@ -92,11 +89,6 @@ Namespace DevExpress.XtraLayout
         Public Sub New()
             Items.Owner = Me
         End Sub
-        Public Function AddItem(text As String, control As Control) As LayoutControlItem
-            Dim it As New LayoutControlItem With {.Text = text, .Control = control}
-            Items.Add(it)
-            Return it
-        End Function
         ''' <summary>Offset of the items from the group's corner: a caption and border when shown, else the indent.</summary>
         Friend Function ContentOffset(captionHeight As Integer) As Point
             If GroupBordersVisible Then Return New Point(6, If(TextVisible, captionHeight + 6, 6))
@@ -106,8 +98,6 @@ Namespace DevExpress.XtraLayout
 
     Public Class OptionsCustomizationForm
         Public Property DesignTimeCustomizationFormPositionAndSize As Rectangle
-        Public Property ShowPropertyGrid As Boolean
-        Public Property AllowHandleDeleteKey As Boolean
     End Class
 
     Public Class LayoutControl
@@ -117,7 +107,6 @@ Namespace DevExpress.XtraLayout
         Private mInit As Integer
         Public ReadOnly Property OptionsCustomizationForm As New OptionsCustomizationForm
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public Property AllowCustomization As Boolean
         Public Sub New()
             SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer, True)
         End Sub
@@ -137,28 +126,36 @@ Namespace DevExpress.XtraLayout
             End Get
         End Property
 
-        ''' <summary>Screen bounds (in this control) of each item, the Root's design size stretched to the client size.</summary>
-        Private Iterator Function ItemBounds(group As LayoutControlGroup, origin As Point, sx As Double, sy As Double) As IEnumerable(Of KeyValuePair(Of BaseLayoutItem, Rectangle))
+        ''' <summary>Design bounds of each item, nested groups included, in the Root's coordinates.</summary>
+        Private Iterator Function ItemBounds(group As LayoutControlGroup, origin As Point) As IEnumerable(Of KeyValuePair(Of BaseLayoutItem, Rectangle))
             Dim off = group.ContentOffset(CaptionHeight)
             For Each it In group.Items
-                Dim r As New Rectangle(origin.X + off.X + CInt(it.Location.X * sx), origin.Y + off.Y + CInt(it.Location.Y * sy),
-                                       CInt(it.Size.Width * sx), CInt(it.Size.Height * sy))
+                Dim r As New Rectangle(origin.X + off.X + it.Location.X, origin.Y + off.Y + it.Location.Y, it.Size.Width, it.Size.Height)
                 Yield New KeyValuePair(Of BaseLayoutItem, Rectangle)(it, r)
                 Dim g = TryCast(it, LayoutControlGroup)
                 If g IsNot Nothing Then
-                    For Each kv In ItemBounds(g, r.Location, sx, sy)
+                    For Each kv In ItemBounds(g, r.Location)
                         Yield kv
                     Next
                 End If
             Next
         End Function
 
-        Private Function Scales() As Tuple(Of Double, Double)
-            Dim w = Math.Max(1, mRoot.Size.Width), h = Math.Max(1, mRoot.Size.Height)
+        ''' <summary>Bounds of each item for the present size: widths stretch with the control; the extra height goes to
+        ''' the rows of the tall items (grids, memos), items above keep their place and items below move down.</summary>
+        Private Function Arrange() As List(Of KeyValuePair(Of BaseLayoutItem, Rectangle))
+            Dim items = ItemBounds(mRoot, Point.Empty).ToList()
             Dim off = mRoot.ContentOffset(CaptionHeight)
-            Dim sx = Math.Max(0.1, (ClientSize.Width - 2 * off.X) / Math.Max(1, w - 2 * off.X))
-            Dim sy = Math.Max(0.1, (ClientSize.Height - 2 * off.Y) / Math.Max(1, h - 2 * off.Y))
-            Return Tuple.Create(sx, sy)
+            Dim sx = Math.Max(0.1, (ClientSize.Width - 2 * off.X) / Math.Max(1, mRoot.Size.Width - 2 * off.X))
+            Dim dy = ClientSize.Height - Math.Max(1, mRoot.Size.Height)
+            Dim tall = items.Where(Function(kv) TypeOf kv.Key Is LayoutControlItem AndAlso kv.Value.Height >= 50).Select(Function(kv) kv.Value).ToList()
+            Dim y0 = 0, y1 = 0
+            If tall.Count > 0 Then y0 = tall.Min(Function(r) r.Top) : y1 = tall.Max(Function(r) r.Bottom) Else dy = 0
+            Dim k = Math.Max(0.1, (y1 - y0 + dy) / Math.Max(1, y1 - y0))
+            Dim mapY = Function(y As Integer) If(y <= y0, y, If(y >= y1, y0 + CInt((y1 - y0) * k) + (y - y1), y0 + CInt((y - y0) * k)))
+            Dim mapX = Function(x As Integer) off.X + CInt((x - off.X) * sx)
+            Return items.Select(Function(kv) New KeyValuePair(Of BaseLayoutItem, Rectangle)(kv.Key,
+                                Rectangle.FromLTRB(mapX(kv.Value.Left), mapY(kv.Value.Top), mapX(kv.Value.Right), mapY(kv.Value.Bottom)))).ToList()
         End Function
 
         Private Function TextWidth(it As BaseLayoutItem) As Integer
@@ -169,8 +166,7 @@ Namespace DevExpress.XtraLayout
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
             MyBase.OnLayout(e)
             If mRoot Is Nothing OrElse mInit > 0 Then Return
-            Dim s = Scales()
-            For Each kv In ItemBounds(mRoot, Point.Empty, s.Item1, s.Item2)
+            For Each kv In Arrange()
                 Dim it = TryCast(kv.Key, LayoutControlItem)
                 If it Is Nothing OrElse it.Control Is Nothing Then Continue For
                 Dim r = Rectangle.Inflate(kv.Value, -2, -2)
@@ -190,8 +186,7 @@ Namespace DevExpress.XtraLayout
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
             If mRoot Is Nothing Then Return
-            Dim s = Scales()
-            For Each kv In ItemBounds(mRoot, Point.Empty, s.Item1, s.Item2)
+            For Each kv In Arrange()
                 Dim it = kv.Key, r = kv.Value
                 Dim g = TryCast(it, LayoutControlGroup)
                 If g IsNot Nothing Then
@@ -210,10 +205,6 @@ Namespace DevExpress.XtraLayout
             Next
         End Sub
 
-        Public Function GetItemByControl(c As Control) As LayoutControlItem
-            If mRoot Is Nothing Then Return Nothing
-            Return ItemBounds(mRoot, Point.Empty, 1, 1).Select(Function(kv) TryCast(kv.Key, LayoutControlItem)).FirstOrDefault(Function(i) i IsNot Nothing AndAlso i.Control Is c)
-        End Function
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             mInit += 1

@@ -19,8 +19,6 @@ Namespace DevExpress.XtraWaitForm
         End Sub
         Public Overridable Sub SetDescription(description As String)
         End Sub
-        Public Overridable Sub ProcessCommand(cmd As [Enum], arg As Object)
-        End Sub
         Protected Overrides ReadOnly Property ShowWithoutActivation As Boolean
             Get
                 Return True
@@ -38,11 +36,6 @@ Namespace DevExpress.XtraWaitForm
         Public ReadOnly Property AppearanceDescription As New DevExpress.Utils.AppearanceObject
         Public Property ShowCaption As Boolean = True
         Public Property ShowDescription As Boolean = True
-        Public Property AnimationToTextDistance As Integer
-        Public Property ImageHorzOffset As Integer
-        Public Property WaitAnimationType As Integer
-        Public Property LineAnimationElementHeight As Integer
-        Public Property BarAnimationElementThickness As Integer
         Public Property ContentAlignment As HorizontalAlignment
         Public Sub New()
             SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint, True)
@@ -103,7 +96,6 @@ Namespace DevExpress.XtraSplashScreen
         Public Property ClosingDelay As Integer
         Public Property SplashFormStartPosition As SplashFormStartPosition
         Public Property SplashFormLocation As Point
-        Public Property ActiveGlassForm As Object
 
         Public Sub New()
         End Sub
@@ -136,11 +128,6 @@ Namespace DevExpress.XtraSplashScreen
             End Get
         End Property
 
-        Public ReadOnly Property SplashForm As Form
-            Get
-                Return mForm
-            End Get
-        End Property
 
         Public Shared Sub ShowForm(formType As Type)
             ShowForm(Nothing, formType, False, False, False)
@@ -192,7 +179,7 @@ Namespace DevExpress.XtraSplashScreen
             End If
             mForm.Location = If(SplashFormStartPosition = SplashFormStartPosition.Manual, SplashFormLocation,
                                 New Point(area.Left + (area.Width - mForm.Width) \ 2, area.Top + (area.Height - mForm.Height) \ 2))
-            Dim ownerForm = TryCast(owner, Form)
+            Dim ownerForm = If(owner Is Nothing, Nothing, TryCast(owner.TopLevelControl, Form))
             If ownerForm IsNot Nothing AndAlso ownerForm.IsHandleCreated AndAlso Not ownerForm.InvokeRequired Then
                 mForm.Show(ownerForm)
             Else
@@ -232,9 +219,6 @@ Namespace DevExpress.XtraSplashScreen
         End Sub
         Public Sub SetWaitFormDescription(description As String)
             OnForm(Sub(w) w.SetDescription(description))
-        End Sub
-        Public Sub SendCommand(cmd As [Enum], arg As Object)
-            OnForm(Sub(w) w.ProcessCommand(cmd, arg))
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)

@@ -76,7 +76,6 @@ Namespace DevExpress.Utils
         Public Property VAlignment As VertAlignment
         Public Property WordWrap As WordWrap
         Public Property Trimming As Trimming
-        Public Property HotkeyPrefix As Integer
 
         Public Sub Assign(o As TextOptions)
             HAlignment = o.HAlignment : VAlignment = o.VAlignment : WordWrap = o.WordWrap : Trimming = o.Trimming
@@ -193,11 +192,16 @@ Namespace DevExpress.Utils
         Public Function GetFont(defaultFont As Font) As Font
             Dim f As Font = If(Options.UseFont AndAlso mFont IsNot Nothing, mFont, defaultFont)
             If f Is Nothing Then f = Control.DefaultFont
-            If FontStyleDelta <> FontStyle.Regular OrElse FontSizeDelta <> 0 Then
-                f = New Font(f.FontFamily, Math.Max(1.0F, f.Size + FontSizeDelta), f.Style Or FontStyleDelta)
+            If FontStyleDelta = FontStyle.Regular AndAlso FontSizeDelta = 0 Then Return f
+            ' the derived font is kept while its base and deltas stay the same
+            If mDerivedFrom IsNot f OrElse mDerived Is Nothing OrElse mDerived.Style <> (f.Style Or FontStyleDelta) OrElse mDerived.Size <> Math.Max(1.0F, f.Size + FontSizeDelta) Then
+                mDerived = New Font(f.FontFamily, Math.Max(1.0F, f.Size + FontSizeDelta), f.Style Or FontStyleDelta)
+                mDerivedFrom = f
             End If
-            Return f
+            Return mDerived
         End Function
+        Private mDerived As Font
+        Private mDerivedFrom As Font
 
         Public Function GetForeColor(defaultColor As Color) As Color
             Return If(Options.UseForeColor AndAlso Not mForeColor.IsEmpty, mForeColor, defaultColor)

@@ -38,10 +38,6 @@ Namespace DevExpress.Utils.Behaviors
                 b.Attach(target)
             Next
         End Sub
-        Public Function GetBehaviors(target As Object) As Behavior()
-            Dim b As Behavior() = Nothing
-            Return If(mMap.TryGetValue(target, b), b, New Behavior() {})
-        End Function
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
@@ -111,7 +107,6 @@ Namespace DevExpress.Utils.DragDrop
         Public Property Source As Object
         Public Property Target As Object
         Public Property Location As Point
-        Public Property KeyState As Integer
         Public Property Tag As Object
         ''' <summary>The Windows Forms drag arguments this was made from.</summary>
         Public Property DragEventArgs As DragEventArgs
@@ -128,8 +123,6 @@ Namespace DevExpress.Utils.DragDrop
         Inherits Component
         Public Event DragOver As DragOverEventHandler
         Public Event DragDrop As DragDropEventHandler
-        Public Event BeginDragDrop As EventHandler
-        Public Event EndDragDrop As EventHandler
         Public Sub New()
         End Sub
         Public Sub New(container As IContainer)
@@ -140,12 +133,6 @@ Namespace DevExpress.Utils.DragDrop
         End Sub
         Public Sub RaiseDragDrop(sender As Object, e As DragDropEventArgs)
             RaiseEvent DragDrop(sender, e)
-        End Sub
-        Public Sub RaiseBeginDragDrop(sender As Object, e As EventArgs)
-            RaiseEvent BeginDragDrop(sender, e)
-        End Sub
-        Public Sub RaiseEndDragDrop(sender As Object, e As EventArgs)
-            RaiseEvent EndDragDrop(sender, e)
         End Sub
     End Class
 

@@ -71,10 +71,6 @@ Namespace DevExpress.Utils.Drawing
         Inherits ObjectInfoArgs
         Public Property Caption As String = ""
         Public Property AllowColoring As Boolean
-        Public Property CaptionRect As Rectangle
-        Public Property IsTopMost As Boolean
-        Public Property HeaderPosition As Integer
-        Public Property InnerElements As Object
         Public ReadOnly Property Appearance As New AppearanceObject
     End Class
 

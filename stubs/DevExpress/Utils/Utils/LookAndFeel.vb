@@ -14,18 +14,11 @@ Namespace DevExpress.LookAndFeel
         Public ReadOnly Property Owner As Object
         Public Property Style As LookAndFeelStyle = LookAndFeelStyle.Skin
         Public Property UseDefaultLookAndFeel As Boolean = True
-        Public Property UseWindowsXPTheme As Boolean
         Public Property SkinName As String = ""
         Public Sub New(owner As Object)
             Me.Owner = owner
         End Sub
         Public Shared ReadOnly Property [Default] As New UserLookAndFeel(Nothing)
-        Public Sub SetSkinStyle(skinName As String)
-            Me.SkinName = skinName : Style = LookAndFeelStyle.Skin : UseDefaultLookAndFeel = False
-        End Sub
-        Public Sub SetFlatStyle()
-            Style = LookAndFeelStyle.Flat : UseDefaultLookAndFeel = False
-        End Sub
         Public Sub Assign(source As UserLookAndFeel)
             Style = source.Style : UseDefaultLookAndFeel = source.UseDefaultLookAndFeel : SkinName = source.SkinName
         End Sub
@@ -43,7 +36,6 @@ Namespace DevExpress.LookAndFeel
             Public Shared ReadOnly Property Warning As Color = Color.FromArgb(214, 120, 0)
             Public Shared ReadOnly Property Critical As Color = Color.FromArgb(196, 43, 28)
             Public Shared ReadOnly Property ControlText As Color = SystemColors.ControlText
-            Public Shared ReadOnly Property DisabledText As Color = SystemColors.GrayText
         End Class
         Public NotInheritable Class FillColors
             Private Sub New()
@@ -52,7 +44,6 @@ Namespace DevExpress.LookAndFeel
             Public Shared ReadOnly Property Warning As Color = Color.FromArgb(255, 236, 200)
             Public Shared ReadOnly Property Critical As Color = Color.FromArgb(245, 210, 206)
             Public Shared ReadOnly Property Success As Color = Color.FromArgb(214, 238, 214)
-            Public Shared ReadOnly Property Primary As Color = Color.FromArgb(0, 114, 198)
         End Class
     End Class
 

@@ -35,6 +35,7 @@ Namespace DevExpress.Utils
     ''' <summary>A list of images that buttons and editors take by index.</summary>
     Public Class ImageCollection
         Inherits Component
+        Implements ISupportInitialize
         Public ReadOnly Property Images As New ImageCollectionImages
         Public Property ImageSize As Size = New Size(16, 16)
 
@@ -55,6 +56,11 @@ Namespace DevExpress.Utils
                 If value IsNot Nothing Then Images.List.AddRange(value.Images)
             End Set
         End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
     End Class
 

@@ -1,0 +1,390 @@
+Imports System.Data.SqlClient
+Imports System.Drawing
+Imports ESS.Objects
+
+Namespace ESS.Bussines
+    ' The sessions of a period as the older credit-timetable screens index them (idx_sk); ids kept alongside.
+    Public Class SukienTCCollection
+        Friend ReadOnly Items As New List(Of ESSSu_kien)
+        Friend ReadOnly Rows As New List(Of DataRow)
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Items.Count
+            End Get
+        End Property
+
+        Public Function Sukien(i As Integer) As ESSSu_kien
+            Return Items(i)
+        End Function
+
+        Public Function get_Sukien(i As Integer) As ESSSu_kien
+            Return Items(i)
+        End Function
+
+        ' Indexes of the sessions of one class (ID_lop_tc) of a subject (ID_mon_tc; 0 = any).
+        Public Function LoadBy_Mon_Lop(ID_mon_tc As Integer, ID_lop_tc As Integer) As List(Of Integer)
+            Return Enumerable.Range(0, Items.Count).Where(Function(i) Items(i).ID_lop_tc = ID_lop_tc AndAlso (ID_mon_tc = 0 OrElse N(Rows(i)("ID_mon_tc")) = ID_mon_tc)).ToList
+        End Function
+
+        ' Indexes of the sessions of a class on a day in a shift.
+        Public Function LoadBy_Mon_Thu_CaHoc(ID_lop_tc As Integer, Thu As Integer, Ca_hoc As Integer) As List(Of Integer)
+            Return Enumerable.Range(0, Items.Count).Where(Function(i) Items(i).ID_lop_tc = ID_lop_tc AndAlso Items(i).Thu = Thu AndAlso Items(i).Ca_hoc = Ca_hoc).ToList
+        End Function
+
+        ' The sessions at the indexes as rows (idx_sk first).
+        Public Function Mapping(idx As IEnumerable(Of Integer)) As DataTable
+            Dim dt As DataTable = If(Rows.Count > 0, Rows(0).Table.Clone, New DataTable)
+            If Not dt.Columns.Contains("idx_sk") Then dt.Columns.Add("idx_sk", GetType(Integer))
+            For Each i In idx
+                Dim r As DataRow = dt.NewRow
+                For Each c As DataColumn In Rows(i).Table.Columns
+                    r(c.ColumnName) = Rows(i)(c)
+                Next
+                r("Thu") = Items(i).Thu : r("Tiet") = Items(i).Tiet : r("So_tiet") = Items(i).So_tiet : r("Ca_hoc") = Items(i).Ca_hoc
+                r("ID_phong") = If(Items(i).ID_phong > 0, CType(Items(i).ID_phong, Object), DBNull.Value) : r("ID_cb") = If(Items(i).ID_cb = "", DBNull.Value, CType(Items(i).ID_cb, Object))
+                r("idx_sk") = i
+                dt.Rows.Add(r)
+            Next
+            Return dt
+        End Function
+    End Class
+
+    ' The credit-class timetable of a registration period for the older screens: sessions by index, their checks and writes,
+    ' automatic placement and the timetable tables by class, room and lecturer.
+    Partial Public Class Scheduling_TC_Bussines
+        Public ReadOnly Property Ky_dang_ky As Integer
+        Public ReadOnly Property Hoc_ky As Integer
+        Public ReadOnly Property Nam_hoc As String = ""
+        Public ReadOnly Property Tu_ngay As Date = Date.Today
+        Public ReadOnly Property Den_ngay As Date = Date.Today
+        Public ReadOnly Property ds_sukiens As New SukienTCCollection
+        Public Property TKB_change As Boolean
+        ' Days (eTHU) and classes (ID_lop_tc) the automatic placement may use; empty = all.
+        Public Property Thu_xep_TKB As New List(Of Integer)
+        Public Property Lop_xep_TKB As New List(Of Integer)
+        Public ReadOnly Property lps As SuKien_TinChi_OISP
+
+        Public Sub New()
+            _lps = New SuKien_TinChi_OISP()
+        End Sub
+
+        Public Sub New(Ky_dang_ky As Integer)
+            _Ky_dang_ky = Ky_dang_ky
+            Dim dot As DataTable = Q("SELECT * FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = @k", P("@k", Ky_dang_ky))
+            Dim kh As New KeHoachTuan_BLL()
+            If dot.Rows.Count > 0 Then
+                Dim r As DataRow = dot.Rows(0)
+                _Hoc_ky = N(r("Hoc_ky")) : _Nam_hoc = Str(r("Nam_hoc"))
+                If IsDate(r("Tu_ngay")) Then _Tu_ngay = CDate(r("Tu_ngay"))
+                If IsDate(r("Den_ngay")) Then _Den_ngay = CDate(r("Den_ngay"))
+                Dim nam As Integer = N(Left(_Nam_hoc, 4))
+                kh = New KeHoachTuan_BLL(If(N(r("Tu_nam")) > 0, N(r("Tu_nam")), nam), If(N(r("Den_nam")) > 0, N(r("Den_nam")), nam), N(r("Tu_tuan")), If(N(r("Den_tuan")) > 0, N(r("Den_tuan")), 99))
+            End If
+            _lps = New SuKien_TinChi_OISP(0, kh)
+            Load()
+        End Sub
+
+        Private Sub Load()
+            ds_sukiens.Items.Clear() : ds_sukiens.Rows.Clear()
+            Dim dt As DataTable = Q("SELECT s.ID, s.ID_lop_tc, l.ID_mon_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, l.So_sv_max, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, " &
+                "s.Thu, s.Tiet, s.So_tiet, s.Ca_hoc, s.ID_phong, p.So_phong, s.ID_cb, gv.Ho_ten, s.Tu_ngay, s.Den_ngay, s.Tu_tuan, s.Den_tuan, s.Loai_tiet, s.Da_xep_lich, " &
+                "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so " &
+                "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+                "LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop, s.ID",
+                P("@k", Ky_dang_ky))
+            dt.Columns.Add("idx_sk", GetType(Integer))
+            For Each r As DataRow In dt.Rows
+                r("idx_sk") = ds_sukiens.Count
+                ds_sukiens.Items.Add(New ESSSu_kien With {.ID_lop_tc = N(r("ID_lop_tc")), .Thu = N(r("Thu"), -1), .Tiet = N(r("Tiet"), -1), .So_tiet = N(r("So_tiet")), .Ca_hoc = N(r("Ca_hoc")),
+                    .ID_phong = N(r("ID_phong")), .ID_cb = Str(r("ID_cb")), .Tu_ngay = D(r("Tu_ngay")), .Den_ngay = D(r("Den_ngay")), .Loai_tiet = N(r("Loai_tiet")), .Da_xep_lich = N(r("Da_xep_lich")) <> 0})
+                ds_sukiens.Rows.Add(r)
+            Next
+        End Sub
+
+        Private Function ID(idx As Integer) As Integer
+            Return N(ds_sukiens.Rows(idx)("ID"))
+        End Function
+
+        Public Function So_su_kien_chua_xep_lich() As Integer
+            Return ds_sukiens.Items.Where(Function(s) s.Thu < 0 OrElse s.Tiet < 0).Count
+        End Function
+
+        ' ---- checks: another placed session of the period on that day with overlapping periods and dates ----
+        Private Function Clashes(idx As Integer, Tu_ngay As Date, Den_ngay As Date, Thu As Integer, Tu_tiet As Integer, Den_tiet As Integer) As IEnumerable(Of Integer)
+            Return Enumerable.Range(0, ds_sukiens.Count).Where(Function(i)
+                                                                   Dim o = ds_sukiens.Items(i)
+                                                                   Return i <> idx AndAlso o.Thu = Thu AndAlso o.Tiet >= 0 AndAlso o.Tiet <= Den_tiet AndAlso Tu_tiet <= o.Tiet + Math.Max(o.So_tiet, 1) - 1 AndAlso
+                                                                       (o.Tu_ngay = Date.MinValue OrElse Tu_ngay = Date.MinValue OrElse (o.Tu_ngay.Date <= Den_ngay.Date AndAlso Tu_ngay.Date <= o.Den_ngay.Date))
+                                                               End Function)
+        End Function
+
+        Private Function LopsOf(idx As Integer) As List(Of Integer)
+            Return Str(ds_sukiens.Rows(idx)("ID_lops")).Split(","c).Where(Function(x) IsNumeric(x)).Select(Function(x) CInt(x)).ToList
+        End Function
+
+        ' 0 = fits; 1 = the room is taken, 2 = the lecturer is busy, 3 = a class of it is busy (Msg says with what).
+        Public Function KiemTraTKB(idx_sk As Integer, Tu_ngay As Date, Den_ngay As Date, Ca As Integer, Thu As Integer, Tu_tiet As Integer, Den_tiet As Integer, ID_phong As Object, ID_cb As Object, ByRef Msg As String) As Integer
+            Msg = ""
+            Dim mine = LopsOf(idx_sk)
+            For Each i In Clashes(idx_sk, Tu_ngay, Den_ngay, Thu, Tu_tiet, Den_tiet)
+                Dim o = ds_sukiens.Items(i), r = ds_sukiens.Rows(i)
+                Dim what As String = Str(r("Ten_mon")) & " (" & Str(r("Ten_lop_hp")) & ")"
+                If N(ID_phong) > 0 AndAlso o.ID_phong = N(ID_phong) Then Msg = "Trùng phòng " & Str(r("So_phong")) & " với " & what : Return 1
+                If Str(ID_cb) <> "" AndAlso Str(ID_cb) <> "0" AndAlso o.ID_cb = Str(ID_cb) Then Msg = "Trùng giảng viên " & Str(r("Ho_ten")) & " với " & what : Return 2
+                If o.ID_lop_tc <> ds_sukiens.Items(idx_sk).ID_lop_tc AndAlso LopsOf(i).Any(Function(x) mine.Contains(x)) Then Msg = "Trùng lịch lớp với " & what : Return 3
+            Next
+            Return 0
+        End Function
+
+        ' Places / changes session idx_sk and writes it.
+        Public Sub UpdateTKB(idx_sk As Integer, Ca As Integer, Thu As Integer, Tu_tiet As Integer, Den_tiet As Integer, ID_phong As Object, ID_cb As Object, Tu_ngay As Date, Den_ngay As Date, Optional ID_ca_hoc As Integer = -1)
+            Dim s = ds_sukiens.Items(idx_sk)
+            s.Thu = Thu : s.Tiet = Tu_tiet : s.So_tiet = Math.Max(Den_tiet - Tu_tiet + 1, 1) : s.Ca_hoc = If(ID_ca_hoc >= 0, ID_ca_hoc, Ca)
+            s.ID_phong = N(ID_phong) : s.ID_cb = If(Str(ID_cb) = "0", "", Str(ID_cb))
+            If Tu_ngay <> Date.MinValue Then s.Tu_ngay = Tu_ngay
+            If Den_ngay <> Date.MinValue Then s.Den_ngay = Den_ngay
+            s.Da_xep_lich = s.Thu >= 0 AndAlso s.Tiet >= 0
+            Write(idx_sk)
+        End Sub
+
+        Private Sub Write(idx As Integer)
+            Dim s = ds_sukiens.Items(idx)
+            X("UPDATE PLAN_SukiensTinChi_TC SET Thu = @Thu, Tiet = @Tiet, So_tiet = @So_tiet, Ca_hoc = @Ca, ID_phong = @p, ID_cb = @c, Tu_ngay = @tu, Den_ngay = @den, Da_xep_lich = @da WHERE ID = @id",
+              P("@Thu", s.Thu), P("@Tiet", s.Tiet), P("@So_tiet", s.So_tiet), P("@Ca", s.Ca_hoc), P("@p", If(s.ID_phong > 0, CType(s.ID_phong, Object), DBNull.Value)),
+              P("@c", If(s.ID_cb = "", DBNull.Value, CType(s.ID_cb, Object))), P("@tu", If(s.Tu_ngay = Date.MinValue, DBNull.Value, CType(s.Tu_ngay, Object))),
+              P("@den", If(s.Den_ngay = Date.MinValue, DBNull.Value, CType(s.Den_ngay, Object))), P("@da", s.Thu >= 0 AndAlso s.Tiet >= 0), P("@id", ID(idx)))
+        End Sub
+
+        Public Sub UpdateTKB_Phong(idx_sk As Integer, ID_phong As Integer)
+            ds_sukiens.Items(idx_sk).ID_phong = ID_phong : Write(idx_sk)
+        End Sub
+
+        Public Sub UpdateTKB_CanBo(idx_sk As Integer, ID_cb As Object)
+            ds_sukiens.Items(idx_sk).ID_cb = If(Str(ID_cb) = "0", "", Str(ID_cb)) : Write(idx_sk)
+        End Sub
+
+        ' Sets the length of session idx_sk; Them = True adds one more session like it instead.
+        Public Sub SuKiensTinChi_UpdateDB(idx_sk As Integer, So_tiet As Integer, Them As Boolean)
+            If Them Then
+                Dim s = ds_sukiens.Items(idx_sk)
+                SuKiensTinChi_InsertDB(New ESSSu_kien With {.ID_lop_tc = s.ID_lop_tc, .Thu = -1, .Tiet = -1, .So_tiet = So_tiet, .Ca_hoc = s.Ca_hoc, .ID_phong = s.ID_phong,
+                    .ID_cb = s.ID_cb, .Tu_ngay = s.Tu_ngay, .Den_ngay = s.Den_ngay, .Loai_tiet = s.Loai_tiet})
+                Load()
+            Else
+                ds_sukiens.Items(idx_sk).So_tiet = So_tiet : Write(idx_sk)
+            End If
+        End Sub
+
+        ' Adds a session and gives back its ID.
+        Public Function SuKiensTinChi_InsertDB(s As ESSSu_kien) As Integer
+            TKB_change = True
+            Return N(mdlDb.S("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Ca_hoc, ID_phong, ID_cb, Tu_ngay, Den_ngay, Loai_tiet, Da_xep_lich) VALUES " &
+                "(@l, @Thu, @Tiet, @So_tiet, @Ca, @p, @c, @tu, @den, @lt, @da); SELECT SCOPE_IDENTITY()", P("@l", s.ID_lop_tc), P("@Thu", s.Thu), P("@Tiet", s.Tiet), P("@So_tiet", s.So_tiet),
+                P("@Ca", s.Ca_hoc), P("@p", If(s.ID_phong > 0, CType(s.ID_phong, Object), DBNull.Value)), P("@c", If(s.ID_cb = "" OrElse s.ID_cb = "0", DBNull.Value, CType(s.ID_cb, Object))),
+                P("@tu", If(s.Tu_ngay = Date.MinValue, DBNull.Value, CType(s.Tu_ngay, Object))), P("@den", If(s.Den_ngay = Date.MinValue, DBNull.Value, CType(s.Den_ngay, Object))),
+                P("@lt", s.Loai_tiet), P("@da", s.Thu >= 0 AndAlso s.Tiet >= 0)))
+        End Function
+
+        Public Function SuKiensTinChi_SuKienTaoLop_InsertDB(s As ESSSu_kien) As Integer
+            Return SuKiensTinChi_InsertDB(s)
+        End Function
+
+        Public Function SuKiensTinChi_InsertDB_NienChe(s As ESSSu_kien) As Integer
+            Return SuKiensTinChi_InsertDB(s)
+        End Function
+
+        ' Removes session ID (idx_sk its index).
+        Public Sub SuKiensTinChi_Remove(idx_sk As Integer, ID_su_kien As Integer)
+            X("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID = @id", P("@id", ID_su_kien))
+            Load()
+            TKB_change = True
+        End Sub
+
+        Public Sub SaveDB()
+            For i As Integer = 0 To ds_sukiens.Count - 1
+                Write(i)
+            Next
+            TKB_change = False
+        End Sub
+
+        ' Unplaces every session of the period in the database.
+        Public Sub DeleteDB()
+            X("UPDATE PLAN_SukiensTinChi_TC SET Thu = -1, Tiet = -1, Da_xep_lich = 0 WHERE ID_lop_tc IN (SELECT l.ID_lop_tc FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = @k)",
+              P("@k", Ky_dang_ky))
+            Huy_lich()
+        End Sub
+
+        Public Sub Huy_lich()
+            For Each s As ESSSu_kien In ds_sukiens.Items
+                s.Thu = -1 : s.Tiet = -1 : s.Da_xep_lich = False
+            Next
+            TKB_change = True
+        End Sub
+
+        ' Cells (X = day from the first teaching day, Y = period) where session idx can go without a clash over its dates.
+        Public Function List_free_cell(idx As Integer) As ArrayList
+            Dim res As New ArrayList
+            Dim s = ds_sukiens.Items(idx)
+            For t As Integer = EnumNConst.Thu_bat_dau To EnumNConst.Thu_ket_thuc
+                For p As Integer = 0 To EnumNConst.So_tiet_ngay - Math.Max(s.So_tiet, 1)
+                    Dim msg As String = ""
+                    If KiemTraTKB(idx, s.Tu_ngay, s.Den_ngay, s.Ca_hoc, t, p, p + Math.Max(s.So_tiet, 1) - 1, s.ID_phong, s.ID_cb, msg) = 0 Then res.Add(New Point(t - EnumNConst.Thu_bat_dau, p))
+                Next
+            Next
+            Return res
+        End Function
+
+        ' Places the unplaced sessions (lecture or practice) of the chosen classes on the chosen days, first fitting shift start.
+        Private Sub XepTuDong(thucHanh As Boolean)
+            Dim perShift As Integer = Math.Max(EnumNConst.So_tiet_ca_TC, 1)
+            Dim days = If(Thu_xep_TKB IsNot Nothing AndAlso Thu_xep_TKB.Count > 0, Thu_xep_TKB, Enumerable.Range(EnumNConst.Thu_bat_dau, EnumNConst.Thu_ket_thuc - EnumNConst.Thu_bat_dau + 1).ToList)
+            For i As Integer = 0 To ds_sukiens.Count - 1
+                Dim s = ds_sukiens.Items(i)
+                If s.Thu >= 0 OrElse (N(ds_sukiens.Rows(i)("isThuc_hanh")) <> 0) <> thucHanh Then Continue For
+                If Lop_xep_TKB IsNot Nothing AndAlso Lop_xep_TKB.Count > 0 AndAlso Not Lop_xep_TKB.Contains(s.ID_lop_tc) Then Continue For
+                Dim done As Boolean = False
+                For Each t In days
+                    For p As Integer = 0 To EnumNConst.So_tiet_ngay - Math.Max(s.So_tiet, 1) Step perShift
+                        Dim msg As String = ""
+                        If KiemTraTKB(i, s.Tu_ngay, s.Den_ngay, p \ perShift, t, p, p + Math.Max(s.So_tiet, 1) - 1, s.ID_phong, s.ID_cb, msg) = 0 Then
+                            s.Thu = t : s.Tiet = p : s.Ca_hoc = p \ perShift : s.Da_xep_lich = True : done = True : TKB_change = True
+                            Exit For
+                        End If
+                    Next
+                    If done Then Exit For
+                Next
+            Next
+        End Sub
+
+        Public Sub Xep_tu_dong_ly_thuyet()
+            XepTuDong(False)
+        End Sub
+
+        Public Sub Xep_tu_dong_thuc_hanh()
+            XepTuDong(True)
+        End Sub
+
+        Public Sub Tu_dong()
+            XepTuDong(False) : XepTuDong(True)
+        End Sub
+
+        ' ---- lists ----
+        Private Function Sessions(pick As Func(Of DataRow, Boolean)) As DataTable
+            Dim idx = Enumerable.Range(0, ds_sukiens.Count).Where(Function(i) pick(ds_sukiens.Rows(i)))
+            Return ds_sukiens.Mapping(idx)
+        End Function
+
+        ' Sessions of the lecture classes of a subject (ID_mon_tc).
+        Public Function DanhSachLopTinChi(ID_mon_tc As Integer) As DataTable
+            Return Sessions(Function(r) N(r("ID_mon_tc")) = ID_mon_tc AndAlso N(r("isThuc_hanh")) = 0)
+        End Function
+
+        ' Sessions of the practice groups of a lecture class.
+        Public Function DanhSachNhomTinChi(ID_lop_tc As Integer) As DataTable
+            Return Sessions(Function(r) N(r("ID_lop_lt")) = ID_lop_tc AndAlso N(r("isThuc_hanh")) <> 0)
+        End Function
+
+        ' Sessions of every class of the period (Nothing) or of the subjects in the view / Ky_hieu given.
+        Public Function DanhSachLopTinChi_TC(Optional filter As Object = Nothing) As DataTable
+            Return Sessions(MonFilter(filter))
+        End Function
+
+        Private Function MonFilter(filter As Object) As Func(Of DataRow, Boolean)
+            If filter Is Nothing OrElse IsDBNull(filter) Then Return Function(r) True
+            If TypeOf filter Is DataView Then
+                Dim ids As New HashSet(Of Integer)(CType(filter, DataView).Cast(Of DataRowView).Select(Function(v) N(v("ID_mon_tc"))))
+                Return Function(r) ids.Contains(N(r("ID_mon_tc")))
+            End If
+            If IsNumeric(filter) Then Return Function(r) N(r("ID_mon_tc")) = CInt(filter)
+            Dim k As String = filter.ToString
+            Return Function(r) k = "" OrElse Str(r("Ky_hieu")) = k OrElse Str(r("Ten_lop_hp")).StartsWith(k)
+        End Function
+
+        Public Function GetLopTinChi(ID_lop_tc As Integer) As ESSLopTinChi
+            Dim dt As DataTable = Q("SELECT * FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = @l", P("@l", ID_lop_tc))
+            If dt.Rows.Count = 0 Then Return New ESSLopTinChi
+            Dim r As DataRow = dt.Rows(0)
+            Return New ESSLopTinChi With {.ID_lop_tc = ID_lop_tc, .ID_mon_tc = N(r("ID_mon_tc")), .Ten_lop_hp = Str(r("Ten_lop_hp")), .STT_lop = N(r("STT_lop")), .ID_lops = Str(r("ID_lops")),
+                .Tu_tuan = N(r("Tu_tuan")), .Den_tuan = N(r("Den_tuan")), .Tu_ngay = D(r("Tu_ngay")), .Den_ngay = D(r("Den_ngay")), .So_sv_max = N(r("So_sv_max")), .So_sv_min = N(r("So_sv_min")),
+                .ID_lop_lt = N(r("ID_lop_lt")), .isThuc_hanh = N(r("isThuc_hanh")) <> 0, .ID_phong = N(r("ID_phong")), .ID_cb = Str(r("ID_cb")), .Ca_hoc = N(r("Ca_hoc"))}
+        End Function
+
+        ' Period blocks of a class's sessions: Thu, Tu_tiet, Den_tiet, So_tiet.
+        Public Function Load_CapTiet_LopTinChi(ID_lop_tc As Integer) As DataTable
+            Return Q("SELECT ID, Thu, Tiet AS Tu_tiet, Tiet + So_tiet - 1 AS Den_tiet, So_tiet, Ca_hoc FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = @l AND Thu >= 0 ORDER BY Thu, Tiet", P("@l", ID_lop_tc))
+        End Function
+
+        ' The subject plans of a term with their class scope (ID_lops of the plan's class).
+        Public Function PLAN_KeHoachMon_LoadPhamVi(Hoc_ky As Integer, Nam_hoc As String) As DataTable
+            Return Q("SELECT km.ID_kh_mon, km.ID_mon, km.ID_lop, l.Ten_lop, l.ID_he, l.ID_khoa, l.Khoa_hoc, l.ID_chuyen_nganh, l.ID_dt, km.So_hoc_trinh, km.Ly_thuyet, km.Thuc_hanh " &
+                     "FROM PLAN_KeHoachMon km JOIN STU_Lop l ON l.ID_lop = km.ID_lop WHERE (@hk = 0 OR km.Hoc_ky = @hk) AND km.Nam_hoc = @nh", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")))
+        End Function
+
+        ' Splits the practice part of a lecture class into So_nhom groups (new practice classes linked by ID_lop_lt), copying its sessions and / or registrations when asked.
+        Public Sub Edit_Nhom(ID_lop_tc As Integer, So_nhom As Integer, SaoChepSuKien As Boolean, SaoChepDangKy As Boolean, RuleOrderBy As Boolean)
+            Dim lt As ESSLopTinChi = GetLopTinChi(ID_lop_tc)
+            Dim have As Integer = N(mdlDb.S("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_lop_lt = @l", P("@l", ID_lop_tc)))
+            Dim mon As New MonTinChi_Bussines()
+            Dim sv As List(Of Integer) = Q("SELECT d.ID_sv FROM STU_DanhSachLopTinChi d JOIN STU_HoSoSinhVien h ON h.ID_sv = d.ID_sv WHERE d.ID_lop_tc = @l AND ISNULL(d.Huy_dang_ky,0) = 0 ORDER BY " &
+                                           If(RuleOrderBy, "h.Ho_ten", "h.Ma_sv"), P("@l", ID_lop_tc)).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))).ToList
+            For g As Integer = have + 1 To So_nhom
+                Dim th As New ESSLopTinChi With {.ID_mon_tc = lt.ID_mon_tc, .ID_lop_lt = ID_lop_tc, .isThuc_hanh = True, .Ten_lop_hp = lt.Ten_lop_hp & " - N" & g, .STT_lop = g,
+                    .ID_lops = lt.ID_lops, .Tu_tuan = lt.Tu_tuan, .Den_tuan = lt.Den_tuan, .Tu_ngay = lt.Tu_ngay, .Den_ngay = lt.Den_ngay, .So_sv_max = If(So_nhom > 0, lt.So_sv_max \ So_nhom + 1, 0)}
+                Dim id As Integer = mon.ThemMoi_ESSLopTinChi(th)
+                If SaoChepSuKien Then
+                    X("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Ca_hoc, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Loai_tiet, Da_xep_lich) " &
+                      "SELECT @n, -1, -1, So_tiet, Ca_hoc, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan, Tu_nam, Den_nam, 1, 0 FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = @l", P("@n", id), P("@l", ID_lop_tc))
+                End If
+                If SaoChepDangKy AndAlso So_nhom > 0 Then
+                    For k As Integer = g - 1 To sv.Count - 1 Step So_nhom
+                        X("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Duyet) VALUES (@sv, @l, 0, 1)", P("@sv", sv(k)), P("@l", id))
+                    Next
+                End If
+            Next
+            Load()
+        End Sub
+
+        ' ---- timetable tables: one row per session placed, with day, periods, room, lecturer ----
+        Private Function Tkb(pick As Func(Of DataRow, Boolean)) As DataTable
+            Dim dt As DataTable = Sessions(Function(r) pick(r))
+            For Each r As DataRow In dt.Select("Thu < 0")
+                r.Delete()
+            Next
+            dt.AcceptChanges()
+            dt.DefaultView.Sort = "Thu, Tiet"
+            Return dt.DefaultView.ToTable
+        End Function
+
+        Public Function Baocao_TKB_Lop(Optional filter As Object = Nothing) As DataTable
+            Return Tkb(MonFilter(filter))
+        End Function
+
+        Public Function Baocao_TKB_Lop_TinChi(Optional filter As Object = Nothing) As DataTable
+            Return Tkb(MonFilter(filter))
+        End Function
+
+        Public Function Baocao_Xep_TKB_Lop(Optional filter As Object = Nothing) As DataTable
+            Return Sessions(MonFilter(filter))
+        End Function
+
+        Public Function Baocao_TKB_phong() As DataTable
+            Return Tkb(Function(r) N(r("ID_phong")) > 0)
+        End Function
+
+        Public Function Baocao_TKB_TheoPhong(ID_phong As Object) As DataTable
+            Return Tkb(Function(r) N(r("ID_phong")) = N(ID_phong))
+        End Function
+
+        ' Sessions in the rooms of a building.
+        Public Function Baocao_TKB_Nha(ID_nha As Object) As DataTable
+            Dim rooms As New HashSet(Of Integer)(Q("SELECT ID_phong FROM dmPhongHoc WHERE ID_nha = @n", P("@n", N(ID_nha))).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))))
+            Return Tkb(Function(r) rooms.Contains(N(r("ID_phong"))))
+        End Function
+
+        ' Sessions of one lecturer (Nothing = every session with a lecturer).
+        Public Function Baocao_TKB_giaovien(ID_cb As Object) As DataTable
+            Return Tkb(Function(r) Str(r("ID_cb")) <> "" AndAlso (ID_cb Is Nothing OrElse Str(r("ID_cb")) = Str(ID_cb)))
+        End Function
+    End Class
+End Namespace

@@ -1,0 +1,31 @@
+''' <summary>
+''' Answers the program's modal dialogs during a test: each one that opens is recorded and closed
+''' through the button whose text is given (or simply closed).
+''' </summary>
+Public Class Dialogs
+    Implements IDisposable
+
+    Public ReadOnly Seen As New List(Of String)
+    Private ReadOnly mTimer As New Timer With {.Interval = 50}
+    Private ReadOnly mButton As String
+
+    Public Sub New(Optional ByVal button As String = "")
+        mButton = button
+        AddHandler mTimer.Tick, AddressOf Answer
+        mTimer.Start()
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal Then Continue For
+            Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+            Dim b As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text = mButton)
+            If b IsNot Nothing Then b.PerformClick() Else f.Close()
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mTimer.Stop()
+        mTimer.Dispose()
+    End Sub
+End Class
