@@ -5,19 +5,19 @@ Imports ESS.Bussines
 ''' The column layout and the unit's titles that GarviLin_Report_Complex prints: Init clears the
 ''' columns, HeaderTable holds them in order, GetReportHeader reads the titles and signers.
 ''' </summary>
-Public Module ReportModel
-    Public HeaderTable As New Dictionary(Of String, CellReport)
-    Public Tieu_de_ten_bo As String = ""
-    Public Tieu_de_ten_truong As String = ""
-    Public Tieu_de_noi_ky As String = ""
-    Public Tieu_de_chuc_danh As String = ""
-    Public Tieu_de_nguoi_ky As String = ""
+Public NotInheritable Class ReportModel
+    Public Shared HeaderTable As New Dictionary(Of String, CellReport)
+    Public Shared Tieu_de_ten_bo As String = ""
+    Public Shared Tieu_de_ten_truong As String = ""
+    Public Shared Tieu_de_noi_ky As String = ""
+    Public Shared Tieu_de_chuc_danh As String = ""
+    Public Shared Tieu_de_nguoi_ky As String = ""
 
-    Public Sub Init()
+    Public Shared Sub Init()
         HeaderTable = New Dictionary(Of String, CellReport)
     End Sub
 
-    Public Sub GetReportHeader(ByVal ID_dv As String, ByVal UserID As Integer)
+    Public Shared Sub GetReportHeader(ByVal ID_dv As String, ByVal UserID As Integer)
         Dim bc As New BaoCaoTieuDe_Bussines(ID_dv, UserID)
         If bc.Count = 0 Then Exit Sub
         With bc.BaoCaoTieuDe(0)
@@ -29,11 +29,11 @@ Public Module ReportModel
         End With
     End Sub
 
-    Public Sub PrintXtraReport(ByVal report As XtraReport)
+    Public Shared Sub PrintXtraReport(ByVal report As XtraReport)
         Dim tool As New ReportPrintTool(report)
         tool.ShowPreviewDialog()
     End Sub
-End Module
+End Class
 
 ''' <summary>
 ''' One column of GarviLin_Report_Complex: its header, width, the field it shows (none for a row

@@ -572,7 +572,17 @@ CREATE TABLE dbo.[Mark_ToChucThi_NC] (
 GO
 
 CREATE TABLE dbo.[MARK_ToChucThi_NienChe] (
-    [ID_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY
+    [ID_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Hoc_ky] INT,
+    [Nam_hoc] NVARCHAR(20),
+    [ID_mon] INT,
+    [ID_lop] INT,
+    [Cap_tiet] NVARCHAR(10),
+    [Dot_thi] INT,
+    [Lan_thi] INT,
+    [Hinh_thuc_thi] NVARCHAR(50),
+    [Ngay_thi] DATETIME,
+    [Gio_thi] NVARCHAR(20)
 )
 GO
 
@@ -617,7 +627,8 @@ CREATE TABLE dbo.[Mark_ToChucThiChiTiet_NienChe] (
     [ID_thi_ct] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_giao_vien] NVARCHAR(50),
     [ID_phong] INT,
-    [ID_thi] INT
+    [ID_thi] INT,
+    [Ghi_chu] NVARCHAR(500)
 )
 GO
 
@@ -958,6 +969,22 @@ CREATE TABLE dbo.[PLAN_ChuyenNganhHep_Mon] (
 )
 GO
 
+CREATE TABLE dbo.[PLAN_DangKyDayBu_TC] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_lop_tc] INT,
+    [ID_cb] NVARCHAR(50),
+    [Ngay] DATETIME,
+    [Tiet] INT,
+    [So_tiet] INT,
+    [ID_phong] INT,
+    [Ly_do] NVARCHAR(500),
+    [Trang_thai] INT DEFAULT 0,
+    [Nguoi_duyet] NVARCHAR(50),
+    [Ly_do_khong_duyet] NVARCHAR(500),
+    [Ngay_duyet] DATETIME
+)
+GO
+
 CREATE TABLE dbo.[Plan_DangKyMoKhoaTKB] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Duyet] BIT DEFAULT 0,
@@ -1294,9 +1321,9 @@ CREATE TABLE dbo.[PLAN_LopTinChi_TC] (
     [Ly_do] NVARCHAR(500),
     [Nam_hoc_vao_diem] NVARCHAR(200),
     [Ngay_thi] DATETIME,
-    [Nhom_chuyen_nganh] INT,
-    [Nhom_dang_ky] INT,
-    [Nhom_nganh] INT,
+    [Nhom_chuyen_nganh] NVARCHAR(500),
+    [Nhom_dang_ky] NVARCHAR(500),
+    [Nhom_nganh] NVARCHAR(500),
     [Si_so] INT,
     [So_sv_max] INT,
     [So_sv_min] INT,
@@ -1542,7 +1569,9 @@ CREATE TABLE dbo.[PLAN_Sukiens] (
     [ID_cb] NVARCHAR(50),
     [Ca_hoc] INT,
     [Top_thu] INT,
-    [Da_xep_lich] BIT DEFAULT 0
+    [Da_xep_lich] BIT DEFAULT 0,
+    [Loai_tiet] INT DEFAULT 0,
+    [Locked] BIT DEFAULT 0
 )
 GO
 
@@ -2053,7 +2082,7 @@ GO
 
 CREATE TABLE dbo.[SYS_SuKienNguoiDung] (
     [ID_su_kien] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Chuc_nang] INT,
+    [Chuc_nang] NVARCHAR(200),
     [ID_phan_he] INT,
     [Thoi_diem] DATETIME,
     [Su_kien] INT,
@@ -2269,5 +2298,14 @@ CREATE TABLE dbo.[TCT_XepLichThiFieldName] (
     [isEdit] BIT DEFAULT 0,
     [TT] INT,
     [UserID] NVARCHAR(50)
+)
+GO
+
+CREATE TABLE dbo.[TGQuyDoiHeSo] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Nam_hoc] NVARCHAR(20),
+    [Tu_sinh_vien] INT,
+    [Den_sinh_vien] INT,
+    [He_so] FLOAT
 )
 GO

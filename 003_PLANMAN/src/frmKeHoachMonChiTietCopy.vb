@@ -1,4 +1,4 @@
-Imports TELVILIO.Bussines
+Imports ESS.Bussines
 Public Class frmKeHoachMonChiTietCopy
     Dim Loader As Boolean = False
     Dim mID_lop1 As Integer = 0

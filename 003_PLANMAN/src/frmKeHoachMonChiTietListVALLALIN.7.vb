@@ -3,11 +3,11 @@ Imports DevExpress.Utils
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraReports.UI
-Imports TELVILIO.Objects
+Imports ESS.Objects
 Imports ESSConnect
 Imports TorvoLor.rptKeHoachMonHoc
-Imports TELVILIO.Utilities
-Imports TELVILIO.Bussines
+Imports ESS.Utilities
+Imports ESS.Bussines
 Partial Public Class frmKeHoachMonChiTietListVALLALIN
     Inherits System.Windows.Forms.Form
 

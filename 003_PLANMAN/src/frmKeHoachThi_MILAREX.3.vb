@@ -12,8 +12,6 @@ Partial Public Class frmKeHoachThi_MILAREX
     Inherits System.Windows.Forms.Form
 
 #Region "Private members"
-    Dim mHoc_ky As Integer
-    Dim mKhoa_hoc As Integer
 
     Private Function IsAdmin() As Boolean
         ' The comparison is case-sensitive, so only the exact user name "admin" counts.

@@ -4,10 +4,6 @@ Imports ESSUtility
 Partial Public Class frmKeHoachThi_MILAREX
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Width of each week column and the default row height used by both grid layouts.
-    ''' </summary>
-    Private Hei As Integer
 #Region "KHaibao"
 
 #End Region

@@ -162,7 +162,7 @@ ORDER BY d.Ten_co_so, a.Ten_lop_hp, f.Ten_mon", 2, luDot.EditValue)
                     AddTieuDe(dtBaoCao, "Tieu_de1", "SỐ LƯỢNG SINH VIÊN THỰC TẾ TỐT NGHIỆP TẠI " & dr("Ten_co_so").ToString.ToUpper)
                     AddTieuDe(dtBaoCao, "Tieu_de2", $"HỌC KỲ {ConvertToRoman(CInt(cmbHocKy.Text))} NĂM HỌC {cmbNamHoc.Text}")
 
-                    Dim _rpt As New rptIXLAVIO_ThongKeSoLuongSVTTTN(dtBaoCao)
+                    Dim _rpt As New rptIXLAVIO_ThongKeSoLuongSVTTCD(dtBaoCao)
                     _rpt.CreateDocument()
                     rpt.Pages.AddRange(_rpt.Pages)
                 End If

@@ -417,13 +417,13 @@ Partial Public Class frmMoLopVaPhanPhong
     End Sub
     Private Sub mnThemLop_Click(sender As Object, e As EventArgs) Handles mnThemLop.Click
         Try
-            ' A period must be chosen first because its EditValue is passed to frmThemLop.
+            ' A period must be chosen first because its EditValue is passed to lorlaVia_ThemLopTinChi.
             If luDot.Text = "" Then
                 mdlMsg.Thongbao("Bạn vui lòng chọn đợt.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Return
             End If
             Dim m As ESS.Bussines.KeHoachTuan_BLL = New ESS.Bussines.KeHoachTuan_BLL(cmbNamHoc.Text)
-            Dim frm As New frmThemLop(m, luDot.EditValue)
+            Dim frm As New lorlaVia_ThemLopTinChi(m, luDot.EditValue, IIf(cmbHocKy.Text.Trim = "", 0, cmbHocKy.Text), cmbNamHoc.Text)
             frm.ShowDialog()
             ' The grid reloads only when the dialog set Tag to True.
             If frm.Tag = False Then Exit Sub

@@ -314,7 +314,7 @@ FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & dr("ID_lop_tc") & "" & "SELECT @@ID
                                                            "FROM PLAN_LopTinChi_TC a JOIN  PLAN_MonTinChi_TC b ON b.ID_mon_tc = a.ID_mon_tc JOIN  PLAN_HocKyDangKy_TC c ON c.Ky_dang_ky = b.Ky_dang_ky " &
                                                            "LEFT JOIN  dmMonHoc d ON d.ID_mon = b.ID_mon LEFT JOIN  dmBoMon e ON e.ID_bm = d.ID_bm LEFT JOIN  dmKhoa f ON f.ID_khoa = e.ID_khoa " &
                                                            "LEFT JOIN  PLAN_GiaoVien g ON a.ID_cb = CONVERT(NVARCHAR(36),g.ID_cb)  WHERE c.Ky_dang_ky = " & mKy_dang_ky & " ORDER BY b.ID_mon", False, CacheConnect.CacheExpiryTime.FiveMinutes)
-                Dim rpt As New rptDanhSachCacLopTinChiDuKienMo(dt, "HỌC KỲ " & cmbHocKy.Text & " NĂM HỌC " & cmbNamHoc.Text)
+                Dim rpt As New rptDanhSachCacLopTinChi(dt, "HỌC KỲ " & cmbHocKy.Text & " NĂM HỌC " & cmbNamHoc.Text)
                 PrintXtraReport(rpt)
             Else
                 Thongbao("Hãy chọn đợt", vbInformation, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)

@@ -55,11 +55,6 @@ Partial Public Class frmThoiKhoaBieuMain
     ''' This stays Nothing until created, so calls made before then fail.
     ''' </summary>
     Dim us4 As Xep_ThoiKhoaBieu_BLL
-    ''' <summary>
-    ''' Hoc_ky and Nam_hoc start as Nothing, not as empty strings.
-    ''' </summary>
-    Dim Hoc_ky As String
-    Dim Nam_hoc As String
     Dim tuan_no As Integer
 
     ''' <summary>

@@ -254,7 +254,6 @@ Partial Public Class frmXepLichThuCong_New_List
     End Sub
 #End Region
 
-    Public Property Ky_dang_ky As Integer
     Private Sub ReloadCmbChange()
         Dim table As New DataTable
         table.Columns.Add("index")

@@ -452,27 +452,6 @@ Partial Public Class frmXepLichThuCong_New_List
 
 
     End Sub
-    Public Property Tuan_thu As Integer
-    ''' <summary>
-    ''' The term's first and last weeks set both the week columns and the query range of the
-    ''' per-room term view, so they must be set before a session is selected.
-    ''' </summary>
-    Public Property Tuan_bat_dau_ky As Integer
-        Get
-            Return _mTuan_bat_dau_ky
-        End Get
-        Set(ByVal value As Integer)
-            _mTuan_bat_dau_ky = value
-        End Set
-    End Property
-    Public Property Tuan_ket_thuc_ky As Integer
-        Get
-            Return _mTuan_ket_thuc_ky
-        End Get
-        Set(ByVal value As Integer)
-            _mTuan_ket_thuc_ky = value
-        End Set
-    End Property
 
 
     Private Sub btnThoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnThoat.Click

@@ -9,13 +9,6 @@ Partial Public Class frmXepLichThuCong_New_List
 
     'Quyền của user đăng nhập
 #End Region
-    ''' <summary>
-    ''' When True, adding sessions, deleting sessions and clearing fields with the Delete key are
-    ''' all refused.
-    ''' </summary>
-    Public Property Locked As Boolean
-    Public Property Hoc_ky As Integer
-    Public Property Nam_hoc As String
 #Region "Cac thao tac"
 
 #Region "Them su kien"

@@ -97,7 +97,7 @@ Partial Public Class frmXepLichThuCong_New_List
                 Thongbao("Bạn chưa được phân quyền chức năng này", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 Return
             End If
-            Dim frm As New frmSaoChepLichHocTinChi(mbllThoiKhoaBieu, mID_he, mID_chuyen_nganh, mKhoa_hoc, mID_khoa, 0)
+            Dim frm As New lorlaVia_SaoChepSuKienLopTinChi(Ky_dang_ky)
             frm.ShowDialog()
             ' The copy dialog reports success through Tag. A new ThoiKhoaBieu_OISP is then built
             ' and both lists are refetched before any grid is reloaded. If Tag is unset, ToString

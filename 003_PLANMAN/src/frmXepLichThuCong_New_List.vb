@@ -9,7 +9,6 @@ Imports ESS.DBManager
 Imports TorvoLor
 Imports DevExpress.XtraEditors
 Imports System.Management
-Imports Interop
 Imports DevExpress.XtraGrid.Views.BandedGrid
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

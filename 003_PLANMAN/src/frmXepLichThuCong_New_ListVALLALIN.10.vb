@@ -10,7 +10,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             If mQuyen.Them = False Then
                 mdlMsg.Thongbao("Bạn chưa được phân quyền chức năng này", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Else
-                Dim frm As frmSaoChepLichHocTinChi = New frmSaoChepLichHocTinChi(mbllThoiKhoaBieu, mID_he, mID_chuyen_nganh, mKhoa_hoc, mID_khoa, 0)
+                Dim frm As lorlaVia_SaoChepSuKienLopTinChi = New lorlaVia_SaoChepSuKienLopTinChi(Ky_dang_ky)
                 frm.ShowDialog()
                 ' The copy dialog reports success through its Tag holding "true". Only then is the
                 ' timetable object rebuilt and reloaded.

@@ -10,6 +10,7 @@ Imports System.Text
 Imports ESS.Bussines
 Imports ESS.Objects
 Imports ESSConnect
+Imports ESSConnect.Connect
 
 Partial Public Class frmXepLichThuCong_New_ListVALLALIN
     Inherits System.Windows.Forms.Form

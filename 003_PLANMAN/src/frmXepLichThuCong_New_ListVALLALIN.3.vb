@@ -5,11 +5,6 @@ Imports DevExpress.XtraGrid.Views.Grid
 Partial Public Class frmXepLichThuCong_New_ListVALLALIN
     Inherits System.Windows.Forms.Form
 
-    Public Property Den_nam As Integer
-    Public Property Tu_nam As Integer
-
-    Public Property Locked As Boolean
-
     ''' <summary>
     ''' Rebuilds the session list for every course section that is in scope and belongs to an
     ''' allowed department, with one row per session.

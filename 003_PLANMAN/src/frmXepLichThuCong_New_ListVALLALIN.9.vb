@@ -13,8 +13,8 @@ Imports C1.C1Excel
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
 Imports System.Linq
-Imports TELVILIO.Bussines
-Imports TELVILIO.Objects
+Imports ESS.Bussines
+Imports ESS.Objects
 Partial Public Class frmXepLichThuCong_New_ListVALLALIN
     Inherits System.Windows.Forms.Form
 
@@ -308,13 +308,6 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
         End Try
     End Sub
 
-    Public Property ID_co_so As Integer
-    Public Property Den_nam As Integer
-    Public Property Tu_nam As Integer
-    Public Property Locked As Boolean
-    Public Property Hoc_ky As Integer
-    Public Property Nam_hoc As String
-
     Private Function IsContainPhamVi(ByVal listID_lop As List(Of Integer)) As Boolean
         ' When no scope has been built, or the scope checkbox is off, every class passes.
         If IsNothing(dsID_lop_pham_vi) Then Return True
@@ -358,8 +351,6 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
         Return True
     End Function
 
-    Public Property ID_khoas As String
-    Public Property ID_bms As String
     Private Sub AddPhamvi()
         If IsNothing(dtLopHanhChinh) Then Exit Sub
 

@@ -294,7 +294,7 @@ ORDER BY kl.Ten_khoa, d.Ten_lop", arrLops(i).Replace("-1,", ""), mKy_dang_ky)
                             End If
                         Next
 
-                        Dim rpt As New rptDanhSachKeHoachDaoTaoLopSDH_PELRINO(dtResult)
+                        Dim rpt As New rptDanhSachKeHoachDaoTaoSDH_PELRINO(dtResult)
                         rpt.CreateDocument()
                         report.Pages.AddRange(rpt.Pages)
                     End If

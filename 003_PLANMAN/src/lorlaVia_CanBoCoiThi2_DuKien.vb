@@ -2,6 +2,7 @@ Imports System.Data
 Imports DevExpress.XtraEditors
 Imports System.Data.SqlClient
 Imports ESS.DBManager
+Imports ESS.Bussines
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Columns

@@ -5,7 +5,7 @@ Imports System.Drawing.Drawing2D
 Imports System.Windows.Forms
 Imports System.Data.OleDb
 Imports ADODB
-Imports TELVILIO.Bussines
+Imports ESS.Bussines
 Public Class lorlaVia_CheckMonHoc_TheoBoMon
     Inherits System.Windows.Forms.Form
     Dim Loader As Boolean = False

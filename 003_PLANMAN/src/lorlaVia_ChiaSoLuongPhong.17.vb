@@ -7,7 +7,7 @@ Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.BandedGrid
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraSplashScreen
-Imports TELVILIO.Business
+Imports ESS.Business
 Imports ESSConnect
 
 Partial Public Class lorlaVia_ChiaSoLuongPhong

@@ -4,11 +4,11 @@ Imports DevExpress.XtraBars
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraSplashScreen
-Imports TELVILIO.Business
-Imports TELVILIO.DBManager
+Imports ESS.Business
+Imports ESS.DBManager
 Imports ESSConnect
 Imports TorvoLor
-Imports TELVILIOUtility
+Imports ESSUtility
 Imports Newtonsoft.Json
 Imports Spire.Xls
 Partial Public Class lorlaVia_ChonMon

@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
 Imports DevExpress.Utils.Menu
 Imports DevExpress.XtraEditors
-Imports TELVILIO
-Imports TELVILIO.Bussines
+Imports ESS
+Imports ESS.Bussines
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraEditors.Controls
@@ -12,7 +12,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraGrid.Views.Layout
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraSplashScreen
-Imports TELVILIO.Utils
+Imports ESS.Utils
 
 Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
     ''' <summary>

@@ -147,7 +147,7 @@ Partial Public Class lorlaVia_SaoChepLopTinChiOption
             Dim dtLop = dtTo.DefaultView.ToTable(True, "ID_mon", "ID_mon_tc", "Ky_hieu_lop_tc", "So_tin_chi", "ID_lop_tc", "ID_lop_lt", "isThuc_hanh", "Ten_lop_hp", "STT_lop", "ID_lops", "So_sv_min", "So_sv_max")
 
             Dim obj As New ESS.Bussines.MonTinChi_Bussines
-            Dim objdata As New ESS.DataAccess.MonTinChi_DataAccess
+            Dim objdata As New ESS.Bussines.MonTinChi_DataAccess
             Dim objSuKien As New SuKien_TinChi_OISP
 
             ' These are declared outside the loop, so a course with no scope row keeps the

@@ -1,3 +1,4 @@
+Imports DevExpress.XtraSplashScreen
 ''' <summary>
 ''' Two side-by-side panes: source (goc) classes and events on the left, target (dich) classes and
 ''' events on the right. Users tick events in each grid's Chon column, then pick an action from the

@@ -12,7 +12,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
         Tag = False
         ' Only the parameter value "1" switches the per-component period columns on.
         misXepKeHoachMonTheoTongTiet = IIf(Doc_tham_so("isXepKeHoachMonTheoTongTiet") = "1", True, False)
-        Dim _myKeHoachMon As New ESS.DBManager.KehoachMonChiTiet_DAL()
+        Dim _myKeHoachMon As New ESS.Bussines.KehoachMonChiTiet_DAL()
         mdtThanhPhanMon = KhoiTaoThanhPhanMon()
         mdtThietLapTongTiet = _myKeHoachMon.Load_Plan_KeHoachMonLuaChonTongTiet
         mdtThietLapThanhPhanMon = _myKeHoachMon.Load_Plan_KeHoachMonLuaThanhPhanMon

@@ -2,9 +2,9 @@ Imports ESSConnect
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Repository
-Imports TELVILIO.DBManager
-Imports TELVILIO.Bussines
-Imports TELVILIO.Objects
+Imports ESS.DBManager
+Imports ESS.Bussines
+Imports ESS.Objects
 Imports DevExpress.XtraSplashScreen
 
 Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop

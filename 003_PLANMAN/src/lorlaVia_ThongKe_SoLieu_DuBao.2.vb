@@ -1,4 +1,4 @@
-Imports TELVILIO
+Imports ESS
 Imports ESSDTO
 Imports ESSBO
 Imports System
@@ -18,7 +18,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             If fg.DataSource Is Nothing Then
                 mdlMsg.Thongbao("Không có dữ liệu !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Else
-                Dim objectT As New TELVILIOUtility.ExportCommon
+                Dim objectT As New ESSUtility.ExportCommon
                 ' A new ExportCommon is made on each call, so no export state carries over between
                 ' calls.
                 objectT.ExportFromC1flexgridToExcel(fg, Nothing, 1, 1, False, "Arial", 8)

@@ -60,7 +60,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
     Private Sub lorlaVia_XemNhanhThoiKhoaBieu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Tag = False
         ' Load dữ liệu
-        Dim kehoachmon As New ESS.DBManager.KehoachMonChiTiet_DAL
+        Dim kehoachmon As New ESS.Bussines.KehoachMonChiTiet_DAL
         mdtThanhPhanMon = KhoiTaoThanhPhanMon()
         mdtThietLapTongTiet = kehoachmon.Load_Plan_KeHoachMonLuaChonTongTiet
         mdtThietLapThanhPhanMon = kehoachmon.Load_Plan_KeHoachMonLuaThanhPhanMon

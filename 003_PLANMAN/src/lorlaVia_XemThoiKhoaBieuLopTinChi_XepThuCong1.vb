@@ -1,4 +1,4 @@
-Imports TELVILIO.Bussines
+Imports ESS.Bussines
 Public Class lorlaVia_XemThoiKhoaBieuLopTinChi_XepThuCong1
     Private _plan As Scheduling_TC_Bussines
     Dim mdvMon As DataView = Nothing

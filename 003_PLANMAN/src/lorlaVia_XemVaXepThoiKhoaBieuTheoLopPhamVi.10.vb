@@ -8,15 +8,6 @@ Imports ESS
 Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
     Inherits System.Windows.Forms.Form
 
-    Public Property Den_nam As Integer
-
-    Public Property Tu_nam As Integer
-
-    Public Property Locked As Boolean
-
-    Public Property Tuan_thu As Integer
-    Public Property Tuan_bat_dau_ky As Integer
-    Public Property Tuan_ket_thuc_ky As Integer
     Private Sub crdSuKien_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles grvSuKien.CellValueChanged
         Try
             ' loader is False while cells are written from code. Without this guard those writes

@@ -8,7 +8,6 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
     Inherits System.Windows.Forms.Form
 
 #Region "Sự kiện"
-    Public Property Locked As Boolean
 
     Private Sub btnMnXoaSuKien_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnMnXoaSuKien.ItemClick
         Try
@@ -39,7 +38,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                     Dim skUpdate = mListSuKien.Where(Function(x) x.ID = sukien).FirstOrDefault
                     ' Counts the sessions whose ID_lop_tc contains this session's ID_lop_tc,
                     ' including the session being deleted. A count of 1 means it is the only one.
-                    Dim tongbuoi = mbllThoiKhoaBieu.bllSuKienTinChi.GetListSuKien.Where(Function(x) x.ID_lop_tc.Contains(skUpdate.ID_lop_tc)).Count
+                    Dim tongbuoi = mbllThoiKhoaBieu.bllSuKienTinChi.GetListSuKien.Where(Function(x) x.ID_lop_tc = skUpdate.ID_lop_tc).Count
                     If tongbuoi > 1 Then
                         mbllThoiKhoaBieu.bllSuKienTinChi.Delete(skUpdate)
                         mbllThoiKhoaBieu.listSuKien.Remove(skUpdate)
@@ -87,7 +86,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                         For i As Integer = 0 To lstSkAdd.Count - 1
                             ' The count is taken again on each pass from mListSuKien. If the class
                             ' has 3 sessions there, the new session gets Buoi_so 4.
-                            Dim soBuoi = mListSuKien.Where(Function(x) x.ID_lop_tc.Contains(sk.ID_lop_tc)).ToList.Count()
+                            Dim soBuoi = mListSuKien.Where(Function(x) x.ID_lop_tc = sk.ID_lop_tc).ToList.Count()
                             Dim skAdd = lstSkAdd.Item(i)
                             skAdd.Buoi_so = soBuoi + 1
                             ' The ID returned by Insert is stored on the session before the week

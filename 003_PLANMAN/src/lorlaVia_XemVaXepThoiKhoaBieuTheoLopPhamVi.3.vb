@@ -215,7 +215,7 @@ WHERE YEAR(Tu_ngay) = " & CInt(Val(mNam_hoc.Split("-"c)(0))) & " OR YEAR(Den_nga
     Private Sub MapMauSuKien()
         For i As Integer = 0 To mListLopTinChi.Count - 1
 
-            Dim lopTinChiID = mListLopTinChi(i)
+            Dim lopTinChiID = mListLopTinChi(i).ID_lop
 
             ' Events of one credit class are walked in Buoi_so order. The earliest uncoloured
             ' event therefore decides the colour for every event of that class with the same

@@ -8,9 +8,6 @@ Imports DevExpress.XtraPrinting
 Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
     Inherits System.Windows.Forms.Form
 
-    Public Property Den_nam As Integer
-    Public Property Tu_nam As Integer
-    Public Property Tuan_thu As Integer
     Private Function isTrungPhamVi(ByVal sk As ESS.Bussines.Su_kienModel, ByVal thu As Integer, ByVal tiet As Integer, ByVal Tu_ngay As DateTime, ByVal Den_ngay As DateTime) As Boolean
         ' The class-scope clash is only checked when the box is ticked.
         If Not chkCheckDieuKienPhamVi.Checked Then Return False

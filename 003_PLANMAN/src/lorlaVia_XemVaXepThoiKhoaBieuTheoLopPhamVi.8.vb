@@ -20,7 +20,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
     Private Sub grcDanhSach_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles grcTKB.DragDrop
         ' While Locked is set, every drop is refused before any dragged data is read.
         If Locked Then
-            ESS.Objects.mdlMsg.Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.",
+            mdlMsg.Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.",
                                         MsgBoxStyle.Information, "Thông báo", Drawing.ContentAlignment.MiddleCenter)
             Exit Sub
         End If

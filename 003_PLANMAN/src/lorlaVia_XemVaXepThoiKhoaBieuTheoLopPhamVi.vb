@@ -75,12 +75,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
     ''' </summary>
     Private mMinDate, mMaxDate As Date
     Private mMinWeek, mMaxWeek As Integer
-    ''' <summary>
-    ''' The continued line is part of this same declaration, so all seven names, mdtThietLapTongTiet
-    ''' included, are DataTable fields, and each is Nothing until a table is assigned.
-    ''' </summary>
-    Private mdtLichBanGiaoVien, mdtLichBanPhongHoc, mdtLichBanNgayNghi, mdtKeHoachLop, mdtGioHoc, mdtTiets,
-        mdtThietLapTongTiet As DataTable
+    Private mdtLichBanGiaoVien, mdtLichBanPhongHoc, mdtTiets As DataTable
     ''' <summary>
     ''' Integer fields default to 0, so this holds 0 until it is assigned.
     ''' </summary>

@@ -16,11 +16,6 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
 
 #Region "Định nghĩa biến"
 
-    Public Property ID_co_so As Integer
-
-    Public Property Ky_dang_ky As Integer
-    Public Property Locked As Boolean
-
 #End Region
 
 #Region "Kiểm tra giá trị phần lọc"

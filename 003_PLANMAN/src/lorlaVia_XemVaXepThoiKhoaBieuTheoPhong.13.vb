@@ -4,9 +4,9 @@ Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.Grid
-Imports TELVILIO
-Imports TELVILIO.Bussines
-Imports TELVILIO.Objects
+Imports ESS
+Imports ESS.Bussines
+Imports ESS.Objects
 Imports ESSConnect
 Imports Spire.Xls
 

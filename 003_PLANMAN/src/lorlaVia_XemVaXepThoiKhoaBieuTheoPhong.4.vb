@@ -310,7 +310,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                     If Not IsNothing(MySukien) Then
                         Dim isNotTietok As Boolean = False
                         If MySukien.So_tiet > 0 Then
-                            isNotTietok = isNotTietOK(MySukien, j, Tiet)
+                            isNotTietok = Me.isNotTietOK(MySukien, j, Tiet)
                         End If
                         For Each S As String In list_phong
                             If S <> "-1" Then
@@ -475,4 +475,10 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
         ' never Nothing.
         Return view.Columns(0)
     End Function
+
+    ''' <summary>True when the session sk is held for at least one of the classes ID_lops.</summary>
+    Private Shared Function Culop(ByVal sk As Su_kienModel, ByVal ID_lops As List(Of Integer)) As Boolean
+        Return sk.ID_lops IsNot Nothing AndAlso sk.ID_lops.Any(Function(id) ID_lops.Contains(id))
+    End Function
+
 End Class

@@ -121,7 +121,7 @@ finish:
                 If e.Column.FieldName = "Thu" And String.IsNullOrEmpty(Thu.ToString) Then
                     '========================KHÓA LỊCH==================
                     If Locked = True Then
-                        Thongbao("Lịch học đã bị khóa. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", Drawing.ContentAlignment.MiddleCenter)
+                        Thongbao("Lịch học đã bị khóa. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
                         Exit Sub
                     End If
                     skRoot.Thu = -1
@@ -139,7 +139,7 @@ finish:
                 ElseIf e.Column.FieldName = "Tiet" And String.IsNullOrEmpty(Tiet.ToString) Then
                     '========================KHÓA LỊCH==================
                     If Locked = True Then
-                        Thongbao("Lịch học đã bị khóa. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", Drawing.ContentAlignment.MiddleCenter)
+                        Thongbao("Lịch học đã bị khóa. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
                         Exit Sub
                     End If
                     skRoot.Tiet = -1
@@ -236,7 +236,7 @@ finish:
             ' top already apply to this branch.
             If loader And e.Column.FieldName = "Ghi_chu" Then
                 If Locked = True Then
-                    Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", Drawing.ContentAlignment.MiddleCenter)
+                    Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
                     Exit Sub
                 End If
                 Dim idGhiChu As Integer = grvSuKien.GetRowCellValue(e.RowHandle, "ID")
@@ -295,7 +295,7 @@ finish:
     Private Function DoiTuan(ID As Integer, Tu_tuan As Integer, Den_tuan As Integer, So_tiet As Integer) As String
         Dim idAcc As Integer = ID
         If Locked = True Then
-            Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", Drawing.ContentAlignment.MiddleCenter)
+            Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
             Return ""
         End If
 

@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraWaitForm
 Imports DevExpress.XtraSplashScreen
-Imports TELVILIO.DBMANAGER
+Imports ESS.DBMANAGER
 Imports DevExpress.XtraReports.UI
 Imports System.Linq
 

@@ -138,18 +138,6 @@ ORDER BY a.Ngay_thi, a.Tu_tiet, c.So_phong, a.Ten_lops "
     End Sub
 
     ''' <summary>
-    ''' Turns a comma list such as "1, 3" into "1,3". Every item must parse as a Long, so an empty
-    ''' item, as in "1,", throws a FormatException.
-    ''' </summary>
-    Private Shared Function ToNumberList(ByVal strValues As String) As String
-        Dim lstSo As New List(Of String)
-        For Each item In strValues.Split(","c)
-            lstSo.Add(Long.Parse(item.Trim(), System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture))
-        Next
-        Return String.Join(",", lstSo)
-    End Function
-
-    ''' <summary>
     ''' This adds a row for each grid column the user has no settings for yet, so the settings form
     ''' can list every column. Columns whose field name contains "T." are left out. Errors are
     ''' ignored.

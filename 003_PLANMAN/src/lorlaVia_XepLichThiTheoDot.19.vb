@@ -291,18 +291,4 @@ ORDER BY a.Ngay_thi, a.Tu_tiet, e.Ten_mon, a.Ten_phong"
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Turns a comma-separated list such as "3,1" into "3, 1" for an SQL IN list. Each item must
-    ''' parse as a whole number; an empty item, as from a trailing comma, or any other text throws,
-    ''' so only integer text is ever appended to the query. The exception reaches the caller's Catch
-    ''' and no report is printed.
-    ''' </summary>
-    Private Shared Function ToIntegerList(values As String) As String
-        Dim numbers As New List(Of String)()
-        For Each item As String In values.Split(","c)
-            numbers.Add(Integer.Parse(item.Trim(), System.Globalization.CultureInfo.InvariantCulture).ToString(System.Globalization.CultureInfo.InvariantCulture))
-        Next
-        Return String.Join(", ", numbers)
-    End Function
-
 End Class

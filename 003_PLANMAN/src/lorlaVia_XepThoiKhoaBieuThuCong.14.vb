@@ -179,7 +179,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 Thongbao("Bạn chưa được phân quyền chức năng này", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
             End If
-            Dim frm As New frmSaoChepLichHocTinChi(mbllThoiKhoaBieu, mID_he, mID_chuyen_nganh, mKhoa_hoc, mID_khoa, 0)
+            Dim frm As New lorlaVia_SaoChepSuKienLopTinChi(Ky_dang_ky)
             frm.ShowDialog()
             ' The copy dialog signals success with Tag "true". A Nothing Tag throws here and is
             ' swallowed by the empty catch.

@@ -13,7 +13,6 @@ Imports ESS
 Imports ESS.Bussines
 Imports ESS.DBManager
 Imports ESSConnect
-Imports Interop
 Imports PLANMAN.mdlCheckQuyenES
 Imports System.Data.OleDb
 Imports System.Math
@@ -21,12 +20,6 @@ Imports System.Text
 
 Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
     Inherits System.Windows.Forms.Form
-
-    Public Property ID_co_so As Integer
-    Public Property Hoc_ky As Integer
-    Public Property Nam_hoc As String
-
-    Public Property Tuan_thu As Integer
 
     Private Sub LoadData()
         Try

@@ -13,10 +13,6 @@ Imports ESS.UIComponent
 Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
     Inherits System.Windows.Forms.Form
 
-    Public Property Den_nam As Integer
-    Public Property Tu_nam As Integer
-    Public Property Locked As Boolean
-
     ''' <summary>
     ''' Rebuilds the session grid with one row per session of every class that passes the campus,
     ''' department and scope filters. If mListLopTinChi is Nothing, the grid keeps its current

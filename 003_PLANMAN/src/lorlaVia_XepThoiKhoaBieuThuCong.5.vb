@@ -267,5 +267,9 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
         End Try
     End Sub
 
+    ''' <summary>True when the span Tu_ngay..Den_ngay shares at least one day with the period Tu_ngay_gd..Den_ngay_gd.</summary>
+    Private Shared Function TonTaiTrongGiaiDoan(ByVal Tu_ngay As Date, ByVal Den_ngay As Date, ByVal Tu_ngay_gd As Date, ByVal Den_ngay_gd As Date) As Boolean
+        Return Tu_ngay.Date <= Den_ngay_gd.Date AndAlso Tu_ngay_gd.Date <= Den_ngay.Date
+    End Function
 
 End Class

@@ -1,5 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Net.Http
+Imports ESSConnect
 
 Public Class lorlaVia_XepTkbTheoDotXep
     Dim mLoad As Boolean = False

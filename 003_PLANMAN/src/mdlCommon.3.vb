@@ -408,6 +408,7 @@ ELSE
 #End Region
 
 
+    <System.Runtime.CompilerServices.Extension>
     Public Function SelectToTable(dt As DataTable, strSelect As String) As DataTable
         Dim resultTable As New DataTable()
         resultTable = dt.Clone()
@@ -473,6 +474,7 @@ ELSE
         Next
         Return value
     End Function
+    <System.Runtime.CompilerServices.Extension>
     Public Function GetTableList(ByVal dt As DataTable, ByVal FileName As String) As String
         Dim result As String = ""
         Dim dtResul = dt.DefaultView.ToTable(True, FileName)

@@ -128,9 +128,10 @@ CREATE OR REPLACE FUNCTION format_net(numeric, text) RETURNS text LANGUAGE sql I
 
 CREATE OR REPLACE FUNCTION format_net(double precision, text) RETURNS text LANGUAGE sql IMMUTABLE AS $f$ SELECT format_net($1::numeric, $2) $f$;
 -- a value as SQL Server writes it in CONCAT and CONVERT(NVARCHAR, x): bit as 0/1
-CREATE OR REPLACE FUNCTION tsql_str(anynonarray) RETURNS text LANGUAGE sql IMMUTABLE AS $f$ SELECT $1::text $f$;
+DROP FUNCTION IF EXISTS tsql_str(boolean);
+CREATE OR REPLACE FUNCTION tsql_str(anynonarray) RETURNS text LANGUAGE sql IMMUTABLE AS
+  $f$ SELECT CASE WHEN pg_typeof($1) = 'boolean'::regtype THEN (CASE $1::text WHEN 'true' THEN '1' ELSE '0' END) ELSE $1::text END $f$;
 CREATE OR REPLACE FUNCTION tsql_str(text) RETURNS text LANGUAGE sql IMMUTABLE AS $f$ SELECT $1 $f$;
-CREATE OR REPLACE FUNCTION tsql_str(boolean) RETURNS text LANGUAGE sql IMMUTABLE AS $f$ SELECT CASE WHEN $1 THEN '1' ELSE '0' END $f$;
 -- text + text
 CREATE OR REPLACE FUNCTION tsql_concat(text, text) RETURNS text LANGUAGE sql IMMUTABLE AS $f$ SELECT $1 || $2 $f$;
 DO $$ BEGIN
@@ -201,4 +202,4 @@ CREATE OR REPLACE VIEW tsql_sys_tables AS
   SELECT coalesce(n.name, c.relname)::text COLLATE ci AS name, c.oid::int AS object_id, 'U'::text AS type
   FROM pg_class c JOIN pg_namespace s ON s.oid = c.relnamespace LEFT JOIN sqlserver_names n ON n.lname = c.relname
   WHERE s.nspname = 'public' AND c.relkind = 'r' AND c.relname NOT LIKE 'sqlserver\_%';
-CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 8 $f$;
+CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 9 $f$;

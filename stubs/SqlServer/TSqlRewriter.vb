@@ -597,7 +597,7 @@ Namespace SqlServerStandIn
                     End If
                     If IsTextType(pgType) AndAlso args.Count = 2 Then v = {W("tsql_str"), R("(")}.Concat(v).Concat({R(")")}).ToList()
                     o.AddRange({W("CAST"), R("(")}) : o.AddRange(v) : o.Add(W("AS")) : o.Add(W(pgType)) : o.Add(R(")"))
-                Case "CAST", "TRY_CAST""
+                Case "CAST", "TRY_CAST"
                     Dim inner = t.Skip(i + 2).Take(e - i - 2).ToList()
                     Dim asAt = TopIndex(inner, 0, inner.Count, "AS")
                     If asAt < 0 Then Return False

@@ -5,20 +5,20 @@ Namespace ESS.Bussines
     ' A student's registration: the classes and subjects open to the student in a period, those registered, their timetables,
     ' and the credit-count rules (tables STU_DanhSachLopTinChi, PLAN_LopTinChi_TC, PLAN_PhamViDangKy_TC / PLAN_PhamViDangKyLop_TC).
     Public Class PortalDangKyLopTinChi_Bussines
-        Private ReadOnly mID_sv As Integer, mID_dt As Integer, mID_he As Integer, mID_khoa As Integer, mID_nganh As Integer, mID_chuyen_nganh As Integer, mKhoa_hoc As Integer
+        Private ReadOnly mID_sv As String = "", mID_dt As Integer, mID_he As Integer, mID_khoa As Integer, mID_nganh As Integer, mID_chuyen_nganh As Integer, mKhoa_hoc As Integer
 
         Public Sub New()
         End Sub
 
-        Public Sub New(ID_sv As Integer, ID_dt As Integer, ID_he As Integer, ID_khoa As Integer, ID_nganh As Integer, ID_chuyen_nganh As Integer, Khoa_hoc As Integer)
-            mID_sv = ID_sv : mID_dt = ID_dt : mID_he = ID_he : mID_khoa = ID_khoa : mID_nganh = ID_nganh : mID_chuyen_nganh = ID_chuyen_nganh : mKhoa_hoc = Khoa_hoc
+        Public Sub New(ID_sv As Object, ID_dt As Integer, ID_he As Integer, ID_khoa As Integer, ID_nganh As Integer, ID_chuyen_nganh As Integer, Khoa_hoc As Integer)
+            mID_sv = Str(ID_sv) : mID_dt = ID_dt : mID_he = ID_he : mID_khoa = ID_khoa : mID_nganh = ID_nganh : mID_chuyen_nganh = ID_chuyen_nganh : mKhoa_hoc = Khoa_hoc
         End Sub
 
         Private Const Registered As String = "ISNULL(d.Huy_dang_ky,0) = 0 AND ISNULL(d.Rut_bot_hoc_phan,0) = 0"
 
         ' Classes the student has registered in the period(s) (Ky_dang_kys: one or a comma list).
-        Public Function DanhSachLopDaDangKy(ID_sv As Integer, Ky_dang_kys As String, Optional extra As String = "") As DataTable
-            Dim ps As New List(Of SqlParameter) From {P("@sv", ID_sv)}
+        Public Function DanhSachLopDaDangKy(ID_sv As Object, Ky_dang_kys As String, Optional extra As String = "") As DataTable
+            Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
             Return Q("SELECT d.ID_sv, d.ID_lop_tc, l.Ten_lop_hp, l.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, m.So_tin_chi, m.Ky_dang_ky, d.Duyet, d.Ngay_dang_ky " &
                      "FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                      "WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") ORDER BY dm.Ten_mon", ps.ToArray)
@@ -29,8 +29,8 @@ Namespace ESS.Bussines
             "LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb "
 
         ' Sessions of the classes the student has registered.
-        Public Function TKBLopDaDangKy(ID_sv As Integer, Ky_dang_kys As String, Optional extra As String = "") As DataTable
-            Dim ps As New List(Of SqlParameter) From {P("@sv", ID_sv)}
+        Public Function TKBLopDaDangKy(ID_sv As Object, Ky_dang_kys As String, Optional extra As String = "") As DataTable
+            Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
             Return Q(TkbCols & "JOIN STU_DanhSachLopTinChi d ON d.ID_lop_tc = s.ID_lop_tc WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") AND s.Thu >= 0 " &
                      "ORDER BY s.Thu, s.Tiet", ps.ToArray)
         End Function
@@ -53,11 +53,11 @@ Namespace ESS.Bussines
         End Function
 
         ' Open classes of a subject with their registered count, those the student's class may join listed first.
-        Public Function DanhSachLopDuocDangKy(ID_sv As Integer, ID_mon_tc As Integer) As DataTable
+        Public Function DanhSachLopDuocDangKy(ID_sv As Object, ID_mon_tc As Integer) As DataTable
             Return Q("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.So_sv_max, l.So_sv_min, l.isThuc_hanh, l.ID_lop_lt, l.Tu_ngay, l.Den_ngay, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky, " &
                 "CASE WHEN EXISTS (SELECT 1 FROM PLAN_PhamViDangKyLop_TC pl JOIN STU_DanhSach ds ON ds.ID_lop = pl.ID_lop WHERE pl.ID_lop_tc = l.ID_lop_tc AND ds.ID_sv = @sv) THEN 1 ELSE 0 END AS Dung_lop " &
-                "FROM PLAN_LopTinChi_TC l WHERE l.ID_mon_tc = @m AND ISNULL(l.Huy_lop,0) = 0 ORDER BY Dung_lop DESC, l.STT_lop", P("@sv", ID_sv), P("@m", ID_mon_tc))
+                "FROM PLAN_LopTinChi_TC l WHERE l.ID_mon_tc = @m AND ISNULL(l.Huy_lop,0) = 0 ORDER BY Dung_lop DESC, l.STT_lop", P("@sv", Str(ID_sv)), P("@m", ID_mon_tc))
         End Function
 
         ' The periods (Ky_dang_ky list "1,2") of a term and year; "" when none.
@@ -109,7 +109,7 @@ Namespace ESS.Bussines
         ' Registers the student (once per class).
         Public Sub ThemMoi_ESSDanhSachLopTinChi(o As ESSDanhSachLopTinChi)
             X("IF NOT EXISTS (SELECT 1 FROM STU_DanhSachLopTinChi WHERE ID_sv = @sv AND ID_lop_tc = @l) INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Hoc_lai, Cai_thien, Ly_do, Huy_dang_ky, Rut_bot_hoc_phan, Duyet, Ngay_dang_ky) " &
-              "VALUES (@sv, @l, @hl, @ct, @ld, @huy, @rut, 1, GETDATE())", P("@sv", o.ID_sv), P("@l", o.ID_lop_tc), P("@hl", o.Hoc_lai), P("@ct", o.Cai_thien), P("@ld", o.Ly_do),
+              "VALUES (@sv, @l, @hl, @ct, @ld, @huy, @rut, 1, GETDATE())", P("@sv", Str(o.ID_sv)), P("@l", o.ID_lop_tc), P("@hl", o.Hoc_lai), P("@ct", o.Cai_thien), P("@ld", o.Ly_do),
               P("@huy", o.Huy_dang_ky), P("@rut", o.Rut_bot_hoc_phan))
         End Sub
 
@@ -117,8 +117,8 @@ Namespace ESS.Bussines
             ThemMoi_ESSDanhSachLopTinChi(o)
         End Sub
 
-        Public Sub Xoa_ESSDanhSachLopTinChi_Mon(ID_sv As Integer, ID_lop_tc As Integer)
-            X("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = @sv AND ID_lop_tc = @l", P("@sv", ID_sv), P("@l", ID_lop_tc))
+        Public Sub Xoa_ESSDanhSachLopTinChi_Mon(ID_sv As Object, ID_lop_tc As Integer)
+            X("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = @sv AND ID_lop_tc = @l", P("@sv", Str(ID_sv)), P("@l", ID_lop_tc))
         End Sub
 
         ' Students registered in this object's class.
@@ -155,8 +155,8 @@ Namespace ESS.Bussines
             X("UPDATE PLAN_LopTinChi_TC SET Huy_lop = @h, Ly_do = @ld WHERE ID_lop_tc = @l", P("@h", Huy_lop <> 0), P("@ld", If(Ly_do, "")), P("@l", ID_lop_tc))
         End Sub
 
-        Public Sub CapNhat_ESSHuyDangKySV(ID_lop_tc As Integer, ID_sv As Integer, Ly_do As String)
-            X("UPDATE STU_DanhSachLopTinChi SET Huy_dang_ky = 1, Ly_do = @ld WHERE ID_lop_tc = @l AND ID_sv = @sv", P("@ld", If(Ly_do, "")), P("@l", ID_lop_tc), P("@sv", ID_sv))
+        Public Sub CapNhat_ESSHuyDangKySV(ID_lop_tc As Integer, ID_sv As Object, Ly_do As String)
+            X("UPDATE STU_DanhSachLopTinChi SET Huy_dang_ky = 1, Ly_do = @ld WHERE ID_lop_tc = @l AND ID_sv = @sv", P("@ld", If(Ly_do, "")), P("@l", ID_lop_tc), P("@sv", Str(ID_sv)))
         End Sub
 
         Private Shared Function ScopeWhere(ps As List(Of SqlParameter), Hoc_ky As Integer, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String) As String

@@ -6,12 +6,12 @@ Namespace ESS.Bussines
     Public Class ThongTinSinhVien_BLL
         Public ReadOnly Property ThongTinSinhVien As New ThongTinSinhVien
 
-        Public Sub New(ID_sv As Integer, Optional OnlyStudying As Boolean = False)
+        Public Sub New(ID_sv As Object, Optional OnlyStudying As Boolean = False)
             Dim dt As DataTable = Q("SELECT TOP 1 hs.Ma_sv, hs.Ho_ten, ds.ID_lop, l.Ten_lop, l.ID_he, l.ID_khoa, l.Khoa_hoc, l.Nien_khoa, l.ID_chuyen_nganh, cn.Chuyen_nganh, cn.ID_nganh, " &
                 "ISNULL(ds.ID_dt_sv, l.ID_dt) AS ID_dt, ds.ToChuyenNganh AS ID_dt2, cn2.Chuyen_nganh AS Chuyen_nganh2, ds.Trang_thai FROM STU_DanhSach ds " &
                 "JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop l ON l.ID_lop = ds.ID_lop LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = l.ID_chuyen_nganh " &
                 "LEFT JOIN PLAN_ChuongTrinhDaoTao ct2 ON ct2.ID_dt = ds.ToChuyenNganh LEFT JOIN dmChuyenNganh cn2 ON cn2.ID_chuyen_nganh = ct2.ID_chuyen_nganh " &
-                "WHERE ds.ID_sv = @sv AND (@only = 0 OR ds.Trang_thai = 0) ORDER BY ds.Trang_thai", P("@sv", ID_sv), P("@only", If(OnlyStudying, 1, 0)))
+                "WHERE ds.ID_sv = @sv AND (@only = 0 OR ds.Trang_thai = 0) ORDER BY ds.Trang_thai", P("@sv", Str(ID_sv)), P("@only", If(OnlyStudying, 1, 0)))
             If dt.Rows.Count = 0 Then Return
             Dim r As DataRow = dt.Rows(0)
             With ThongTinSinhVien

@@ -4,18 +4,18 @@ Imports ESS.Objects
 Namespace ESS.Bussines
     ' A student's grades (MARK_Diem_TC per subject, MARK_DiemThi_TC per sitting; TBCMH = subject average, Diem_chu = letter).
     Public Class Diem_Bussines
-        Protected ReadOnly mPhan_he As String, mID_sv As Integer, mID_dt As Integer
+        Protected ReadOnly mPhan_he As String, mID_sv As String, mID_dt As Integer
 
-        Public Sub New(Phan_he As String, ID_sv As Integer, ID_dt As Integer)
-            mPhan_he = Phan_he : mID_sv = ID_sv : mID_dt = ID_dt
+        Public Sub New(Phan_he As String, ID_sv As Object, ID_dt As Integer)
+            mPhan_he = Phan_he : mID_sv = Str(ID_sv) : mID_dt = ID_dt
         End Sub
 
         ' The best sitting of each subject (of a term and year when given: Hoc_ky 0 = all); Tich_luy = passed (TBCMH >= 4),
         ' Hoc_lai = failed and to be retaken.
-        Public Function BangDiemSinhVien(ID_sv As Integer, Hoc_ky As Integer, Nam_hoc As String) As DataTable
+        Public Function BangDiemSinhVien(ID_sv As Object, Hoc_ky As Integer, Nam_hoc As String) As DataTable
             Dim dt As DataTable = Q("SELECT d.ID_mon, m.Ky_hieu, m.Ten_mon, m.So_hoc_trinh, t.TBCMH, t.Diem_chu, t.Lan_thi, t.Hoc_ky_thi, t.Nam_hoc_thi FROM MARK_Diem_TC d " &
                 "JOIN MARK_DiemThi_TC t ON t.ID_diem = d.ID_diem JOIN dmMonHoc m ON m.ID_mon = d.ID_mon WHERE d.ID_sv = @sv AND (@dt = 0 OR d.ID_dt = @dt) " &
-                "AND (@hk = 0 OR (t.Hoc_ky_thi = @hk AND t.Nam_hoc_thi = @nh)) ORDER BY d.ID_mon, t.TBCMH DESC", P("@sv", ID_sv), P("@dt", mID_dt), P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")))
+                "AND (@hk = 0 OR (t.Hoc_ky_thi = @hk AND t.Nam_hoc_thi = @nh)) ORDER BY d.ID_mon, t.TBCMH DESC", P("@sv", Str(ID_sv)), P("@dt", mID_dt), P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")))
             Dim res As DataTable = dt.Clone
             res.Columns.Add("Tich_luy", GetType(Boolean)) : res.Columns.Add("Hoc_lai", GetType(Boolean))
             For Each g In dt.Rows.Cast(Of DataRow).GroupBy(Function(r) N(r("ID_mon")))
@@ -34,7 +34,7 @@ Namespace ESS.Bussines
         Private ReadOnly mHoc_ky As Integer, mNam_hoc As String
         Private mBangDiem As DataTable
 
-        Public Sub New(Phan_he As String, ID_sv As Integer, ID_dt As Integer, Hoc_ky As Integer, Nam_hoc As String, TatCa As Boolean)
+        Public Sub New(Phan_he As String, ID_sv As Object, ID_dt As Integer, Hoc_ky As Integer, Nam_hoc As String, TatCa As Boolean)
             MyBase.New(Phan_he, ID_sv, ID_dt)
             mHoc_ky = If(TatCa, 0, Hoc_ky) : mNam_hoc = If(Nam_hoc, "")
         End Sub
@@ -63,7 +63,7 @@ Namespace ESS.Bussines
 
     ' A fee exemption (percentage) of a student for a term.
     Public Class MienGiamHocPhi
-        Public Property ID_sv As Integer
+        Public Property ID_sv As String = ""
         Public Property Hoc_ky As Integer
         Public Property Nam_hoc As String = ""
         Public Property Phan_tram As Double
@@ -75,8 +75,8 @@ Namespace ESS.Bussines
 
         Public Sub New(Hoc_ky As Integer, Nam_hoc As String, sv As idSv)
             For Each r As DataRow In Q("SELECT ID_sv, Hoc_ky, Nam_hoc, Phan_tram, Ly_do FROM STU_MienGiamHocPhi WHERE ID_sv = @sv AND Hoc_ky = @hk AND Nam_hoc = @nh ORDER BY Phan_tram DESC",
-                                       P("@sv", sv.ID_sv), P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, ""))).Rows
-                mList.Add(New MienGiamHocPhi With {.ID_sv = N(r("ID_sv")), .Hoc_ky = N(r("Hoc_ky")), .Nam_hoc = Str(r("Nam_hoc")),
+                                       P("@sv", Str(sv.ID_sv)), P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, ""))).Rows
+                mList.Add(New MienGiamHocPhi With {.ID_sv = Str(r("ID_sv")), .Hoc_ky = N(r("Hoc_ky")), .Nam_hoc = Str(r("Nam_hoc")),
                     .Phan_tram = If(IsNumeric(r("Phan_tram")), CDbl(r("Phan_tram")), 0), .Ly_do = Str(r("Ly_do"))})
             Next
         End Sub
@@ -97,16 +97,16 @@ Namespace ESS.Bussines
         Public Sub ThemMoi_ESSToChucThiDangKyCaiThienDiem(ID_sv As Object, Hoc_ky As Integer, Nam_hoc As String, ID_mon As Integer, Lan_thi As Integer)
             X("IF NOT EXISTS (SELECT 1 FROM MARK_ToChucThiDangKyCaiThienDiem WHERE ID_sv = @sv AND Hoc_ky = @hk AND Nam_hoc = @nh AND ID_mon = @m) " &
               "INSERT INTO MARK_ToChucThiDangKyCaiThienDiem (ID_sv, Hoc_ky, Nam_hoc, ID_mon, Lan_thi, Duyet, Ngay_dang_ky) VALUES (@sv, @hk, @nh, @m, @l, 0, GETDATE())",
-              P("@sv", N(ID_sv)), P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@m", ID_mon), P("@l", Lan_thi))
+              P("@sv", Str(ID_sv)), P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@m", ID_mon), P("@l", Lan_thi))
         End Sub
 
         Public Sub Xoa_ESSToChucThiDangKyCaiThienDiem(ID_sv As Object, Hoc_ky As Integer, Nam_hoc As String, ID_mon As Integer)
-            X("DELETE FROM MARK_ToChucThiDangKyCaiThienDiem WHERE ID_sv = @sv AND Hoc_ky = @hk AND Nam_hoc = @nh AND ID_mon = @m", P("@sv", N(ID_sv)), P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@m", ID_mon))
+            X("DELETE FROM MARK_ToChucThiDangKyCaiThienDiem WHERE ID_sv = @sv AND Hoc_ky = @hk AND Nam_hoc = @nh AND ID_mon = @m", P("@sv", Str(ID_sv)), P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@m", ID_mon))
         End Sub
 
         Public Sub CapNhatDuyet_ESSToChucThiDangKyCaiThienDiem(ID_sv As Object, Hoc_ky As Integer, Nam_hoc As String, ID_mon As Integer, Duyet As Boolean)
             X("UPDATE MARK_ToChucThiDangKyCaiThienDiem SET Duyet = @d WHERE ID_sv = @sv AND Hoc_ky = @hk AND Nam_hoc = @nh AND ID_mon = @m",
-              P("@d", Duyet), P("@sv", N(ID_sv)), P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@m", ID_mon))
+              P("@d", Duyet), P("@sv", Str(ID_sv)), P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@m", ID_mon))
         End Sub
 
         ' Students sitting the subject's exam in the round (MARK_TochucThi_TC / MARK_TochucThiChiTiet_TC).

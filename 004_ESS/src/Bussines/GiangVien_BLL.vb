@@ -139,9 +139,9 @@ Namespace ESS.Bussines
     End Class
 
     Public Class HoSo_BLL
-        ' ID_sv of a student code, or 0.
-        Public Function GetID_SV(Ma_sv As String) As Integer
-            Return N(S("SELECT ID_sv FROM STU_HoSoSinhVien WHERE Ma_sv = @m", P("@m", If(Ma_sv, "").Trim)))
+        ' ID_sv of a student code, or "".
+        Public Function GetID_SV(Ma_sv As String) As String
+            Return Str(S("SELECT ID_sv FROM STU_HoSoSinhVien WHERE Ma_sv = @m", P("@m", If(Ma_sv, "").Trim)))
         End Function
     End Class
 

@@ -23,16 +23,20 @@ Namespace ESS.Bussines
         End Function
 
         ' Indexes of the sessions of one class (ID_lop_tc) of a subject (ID_mon_tc; 0 = any).
-        Public Function LoadBy_Mon_Lop(ID_mon_tc As Integer, ID_lop_tc As Integer) As List(Of Integer)
-            Return Enumerable.Range(0, Items.Count).Where(Function(i) Items(i).ID_lop_tc = ID_lop_tc AndAlso (ID_mon_tc = 0 OrElse N(Rows(i)("ID_mon_tc")) = ID_mon_tc)).ToList
+        Public Function LoadBy_Mon_Lop(ID_mon_tc As Integer, ID_lop_tc As Integer) As List(Of ESSSu_kien)
+            Return Enumerable.Range(0, Items.Count).Where(Function(i) Items(i).ID_lop_tc = ID_lop_tc AndAlso (ID_mon_tc = 0 OrElse N(Rows(i)("ID_mon_tc")) = ID_mon_tc)).Select(Function(i) Items(i)).ToList
         End Function
 
         ' Indexes of the sessions of a class on a day in a shift.
-        Public Function LoadBy_Mon_Thu_CaHoc(ID_lop_tc As Integer, Thu As Integer, Ca_hoc As Integer) As List(Of Integer)
-            Return Enumerable.Range(0, Items.Count).Where(Function(i) Items(i).ID_lop_tc = ID_lop_tc AndAlso Items(i).Thu = Thu AndAlso Items(i).Ca_hoc = Ca_hoc).ToList
+        Public Function LoadBy_Mon_Thu_CaHoc(ID_lop_tc As Integer, Thu As Integer, Ca_hoc As Integer) As List(Of ESSSu_kien)
+            Return Items.Where(Function(s) s.ID_lop_tc = ID_lop_tc AndAlso s.Thu = Thu AndAlso s.Ca_hoc = Ca_hoc).ToList
         End Function
 
-        ' The sessions at the indexes as rows (idx_sk first).
+        ' The sessions given as rows (idx_sk = their index).
+        Public Function Mapping(sessions As IEnumerable(Of ESSSu_kien)) As DataTable
+            Return Mapping(sessions.Select(Function(s) Items.IndexOf(s)).Where(Function(i) i >= 0))
+        End Function
+
         Public Function Mapping(idx As IEnumerable(Of Integer)) As DataTable
             Dim dt As DataTable = If(Rows.Count > 0, Rows(0).Table.Clone, New DataTable)
             If Not dt.Columns.Contains("idx_sk") Then dt.Columns.Add("idx_sk", GetType(Integer))
@@ -61,8 +65,8 @@ Namespace ESS.Bussines
         Public ReadOnly Property ds_sukiens As New SukienTCCollection
         Public Property TKB_change As Boolean
         ' Days (eTHU) and classes (ID_lop_tc) the automatic placement may use; empty = all.
-        Public Property Thu_xep_TKB As New List(Of Integer)
-        Public Property Lop_xep_TKB As New List(Of Integer)
+        Public Property Thu_xep_TKB As New ArrayList
+        Public Property Lop_xep_TKB As New ArrayList
         Public ReadOnly Property lps As SuKien_TinChi_OISP
 
         Public Sub New()
@@ -238,11 +242,13 @@ Namespace ESS.Bussines
         ' Places the unplaced sessions (lecture or practice) of the chosen classes on the chosen days, first fitting shift start.
         Private Sub XepTuDong(thucHanh As Boolean)
             Dim perShift As Integer = Math.Max(EnumNConst.So_tiet_ca_TC, 1)
-            Dim days = If(Thu_xep_TKB IsNot Nothing AndAlso Thu_xep_TKB.Count > 0, Thu_xep_TKB, Enumerable.Range(EnumNConst.Thu_bat_dau, EnumNConst.Thu_ket_thuc - EnumNConst.Thu_bat_dau + 1).ToList)
+            Dim days As List(Of Integer) = If(Thu_xep_TKB IsNot Nothing AndAlso Thu_xep_TKB.Count > 0, Thu_xep_TKB.Cast(Of Object).Select(Function(o) N(o)).ToList,
+                                              Enumerable.Range(EnumNConst.Thu_bat_dau, EnumNConst.Thu_ket_thuc - EnumNConst.Thu_bat_dau + 1).ToList)
+            Dim lops As List(Of Integer) = If(Lop_xep_TKB Is Nothing, New List(Of Integer), Lop_xep_TKB.Cast(Of Object).Select(Function(o) N(o)).ToList)
             For i As Integer = 0 To ds_sukiens.Count - 1
                 Dim s = ds_sukiens.Items(i)
                 If s.Thu >= 0 OrElse (N(ds_sukiens.Rows(i)("isThuc_hanh")) <> 0) <> thucHanh Then Continue For
-                If Lop_xep_TKB IsNot Nothing AndAlso Lop_xep_TKB.Count > 0 AndAlso Not Lop_xep_TKB.Contains(s.ID_lop_tc) Then Continue For
+                If lops.Count > 0 AndAlso Not lops.Contains(s.ID_lop_tc) Then Continue For
                 Dim done As Boolean = False
                 For Each t In days
                     For p As Integer = 0 To EnumNConst.So_tiet_ngay - Math.Max(s.So_tiet, 1) Step perShift
@@ -326,8 +332,8 @@ Namespace ESS.Bussines
             Dim lt As ESSLopTinChi = GetLopTinChi(ID_lop_tc)
             Dim have As Integer = N(mdlDb.S("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_lop_lt = @l", P("@l", ID_lop_tc)))
             Dim mon As New MonTinChi_Bussines()
-            Dim sv As List(Of Integer) = Q("SELECT d.ID_sv FROM STU_DanhSachLopTinChi d JOIN STU_HoSoSinhVien h ON h.ID_sv = d.ID_sv WHERE d.ID_lop_tc = @l AND ISNULL(d.Huy_dang_ky,0) = 0 ORDER BY " &
-                                           If(RuleOrderBy, "h.Ho_ten", "h.Ma_sv"), P("@l", ID_lop_tc)).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))).ToList
+            Dim sv As List(Of String) = Q("SELECT d.ID_sv FROM STU_DanhSachLopTinChi d JOIN STU_HoSoSinhVien h ON h.ID_sv = d.ID_sv WHERE d.ID_lop_tc = @l AND ISNULL(d.Huy_dang_ky,0) = 0 ORDER BY " &
+                                           If(RuleOrderBy, "h.Ho_ten", "h.Ma_sv"), P("@l", ID_lop_tc)).Rows.Cast(Of DataRow).Select(Function(r) Str(r(0))).ToList
             For g As Integer = have + 1 To So_nhom
                 Dim th As New ESSLopTinChi With {.ID_mon_tc = lt.ID_mon_tc, .ID_lop_lt = ID_lop_tc, .isThuc_hanh = True, .Ten_lop_hp = lt.Ten_lop_hp & " - N" & g, .STT_lop = g,
                     .ID_lops = lt.ID_lops, .Tu_tuan = lt.Tu_tuan, .Den_tuan = lt.Den_tuan, .Tu_ngay = lt.Tu_ngay, .Den_ngay = lt.Den_ngay, .So_sv_max = If(So_nhom > 0, lt.So_sv_max \ So_nhom + 1, 0)}

@@ -136,6 +136,12 @@ Namespace ESS.Bussines
             Return Insert(sk)
         End Function
 
+        ' The teaching units of the session (PLAN_SuKienTinChi_TC_KhauBai) take its lecturer and room.
+        Public Sub UpdateKhauBai(sk As Su_kienModel)
+            X("UPDATE PLAN_SuKienTinChi_TC_KhauBai SET ID_cb = @c, ID_phong_lich_giang = @p WHERE ID_su_kien = @id",
+              P("@c", If(sk.ID_cb = "" OrElse sk.ID_cb = "0", DBNull.Value, CType(sk.ID_cb, Object))), P("@p", If(sk.ID_phong > 0, CType(sk.ID_phong, Object), DBNull.Value)), P("@id", sk.ID))
+        End Sub
+
         Public Sub Update_PhongHoc(sk As Su_kienModel)
             X("UPDATE PLAN_SukiensTinChi_TC SET ID_phong = @p WHERE ID = @id", P("@p", If(sk.ID_phong > 0, CType(sk.ID_phong, Object), DBNull.Value)), P("@id", sk.ID))
         End Sub

@@ -266,6 +266,29 @@ Namespace ESS.Bussines
                 Select(Function(o) "Giảng viên dạy ở cơ sở khác cùng buổi: " & Describe(o)))
         End Function
 
+        Public Function isGiaoVienCoSoOK_Message(sk As Su_kienModel, ID_cb As String, thu As Integer, tiet As Integer, Tu_tuan As Integer, Den_tuan As Integer) As String
+            Return isGiaoVienCoSoOK_Message(sk, ID_cb, thu, tiet, WeekStart(Tu_tuan), WeekEnd(Den_tuan))
+        End Function
+
+        Public Function isPhamViOK_Message(sk As Su_kienModel, thu As Integer, tiet As Integer, Tu_tuan As Integer, Den_tuan As Integer) As String
+            Return isPhamViOK_Message(sk, thu, tiet, WeekStart(Tu_tuan), WeekEnd(Den_tuan))
+        End Function
+
+        ' First / last day of a week of the loaded plan (by Tuan_thu; the whole range when not found).
+        Private Function WeekStart(Tuan_thu As Integer) As Date
+            For i As Integer = 0 To mKhTuan.Count - 1
+                If mKhTuan(i).Tuan_thu = Tuan_thu Then Return mKhTuan(i).Tu_ngay
+            Next
+            Return mKhTuan.MinDate
+        End Function
+
+        Private Function WeekEnd(Tuan_thu As Integer) As Date
+            For i As Integer = mKhTuan.Count - 1 To 0 Step -1
+                If mKhTuan(i).Tuan_thu = Tuan_thu Then Return mKhTuan(i).Den_ngay
+            Next
+            Return mKhTuan.MaxDate
+        End Function
+
         ' The administrative classes of sk already busy at thu/tiet in the dates.
         Public Function isPhamViOK_Message(sk As Su_kienModel, thu As Integer, tiet As Integer, Tu_ngay As Date, Den_ngay As Date) As String
             Dim mine As List(Of Integer) = LopsOf(sk)

@@ -59,7 +59,8 @@ Namespace ESS.Bussines
             For Each r As DataRow In dt.Rows
                 ds_sukiens.Add(New Su_kien With {.ID_kh_tuan = ID_kh_tuan, .ID_lop = N(r("ID_lop")), .ID_mon = N(r("ID_mon")), .ID_lop_ghep = N(r("ID_lop_ghep")),
                     .Thu = N(r("Thu"), -1), .Tiet = N(r("Tiet"), -1), .So_tiet = N(r("So_tiet")), .Ca_hoc = N(r("Ca_hoc")), .Top_thu = N(r("Top_thu")), .ID_cb = Str(r("ID_cb")),
-                    .ID_phong = N(r("ID_phong")), .Da_xep_lich = N(r("Da_xep_lich")) <> 0, .Ten_mon = Str(r("Ten_mon")), .Ten_lop = Str(r("Ten_lop"))},
+                    .ID_phong = N(r("ID_phong")), .Da_xep_lich = N(r("Da_xep_lich")) <> 0, .Ten_mon = Str(r("Ten_mon")), .Ten_lop = Str(r("Ten_lop")),
+                    .Locked = dt.Columns.Contains("Locked") AndAlso N(r("Locked")) <> 0, .Loai_tiet = If(dt.Columns.Contains("Loai_tiet"), N(r("Loai_tiet")), 0)},
                     N(r("ID")), Str(r("Ho_ten")), Str(r("So_phong")), Str(r("Ky_hieu")))
             Next
         End Sub

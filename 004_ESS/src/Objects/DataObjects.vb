@@ -373,7 +373,7 @@ Namespace ESS.Objects
         Public Property Ly_do As String = ""
         Public Property Huy_dang_ky As Boolean
         Public Property ID_lop_tc As Integer
-        Public Property ID_sv As Integer
+        Public Property ID_sv As String = ""
         Public Property Rut_bot_hoc_phan As Boolean
         Public Property Chuyen_nganh2 As Integer
         Public Property Cai_thien As Boolean
@@ -471,7 +471,7 @@ Namespace ESS.Objects
 
     ''' <summary>A student id.</summary>
     Public Class idSv
-        Public Property ID_sv As Integer
+        Public Property ID_sv As String = ""
     End Class
 
     ''' <summary>A session read from an imported timetable text.</summary>

@@ -813,6 +813,7 @@ Namespace DevExpress.XtraGrid
             Dim res As Object = Nothing
             If Not _view.OnValidatingEditor(nv, res) Then Return
             _view.SetRowCellValue(h, gc, res)
+            _view.ModifiedRow = h
         End Sub
 
         Friend Sub BeginEditFocused()
@@ -905,6 +906,7 @@ Namespace DevExpress.XtraGrid
             Dim res As Object = Nothing
             If Not _view.OnValidatingEditor(v, res) Then Return False
             _view.SetRowCellValue(_editHandle, _editColumn, res)
+            _view.ModifiedRow = _editHandle
             Return True
         End Function
 

@@ -1017,7 +1017,20 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If moveHost AndAlso Host IsNot Nothing Then Host.ShowFocus()
                 Return
             End If
+            If _rejecting Then Return
             If Host IsNot Nothing Then Host.CloseEditorInternal(True)
+            ' a row edited by the user is validated before the focus leaves it
+            If ModifiedRow = old AndAlso IsDataRow(old) AndAlso Not ValidateFocusedRow() Then
+                ModifiedRow = old
+                If Host IsNot Nothing AndAlso Host.IsHandleCreated Then
+                    _rejecting = True
+                    Host.BeginInvoke(New MethodInvoker(Sub()
+                                                           _rejecting = False
+                                                           Host?.ShowFocus()
+                                                       End Sub))
+                End If
+                Return
+            End If
             CommitNewRow()
             _focused = value
             If Not OptionsSelection.MultiSelect OrElse moveHost Then
@@ -1296,7 +1309,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Function UpdateCurrentRow() As Boolean
             CloseEditor()
-            Return CommitNewRow() AndAlso ValidateFocusedRow()
+            Return ValidateFocusedRow() AndAlso CommitNewRow()
         End Function
 
         Public Sub CancelUpdateCurrentRow()
@@ -1306,8 +1319,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             _newRow = Nothing
         End Sub
 
+        Friend ModifiedRow As Integer = GridControl.InvalidRowHandle
+        Private _rejecting As Boolean
+
         Friend Function ValidateFocusedRow() As Boolean
             Dim h = FocusedRowHandle
+            ModifiedRow = GridControl.InvalidRowHandle
             If Not IsDataRow(h) Then Return True
             Dim e As New ValidateRowEventArgs(h, GetRow(h))
             RaiseEvent ValidateRow(Me, e)
@@ -1790,15 +1807,11 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Event CustomDrawCell As RowCellCustomDrawEventHandler
         Public Event CustomDrawColumnHeader As ColumnHeaderCustomDrawEventHandler
         Public Event CustomDrawRowIndicator As RowIndicatorCustomDrawEventHandler
-        Public Event CustomDrawGroupRow As RowObjectCustomDrawEventHandler
-        Public Event CustomDrawFooterCell As FooterCellCustomDrawEventHandler
         Public Event CellMerge As CellMergeEventHandler
         Public Event CustomRowCellEdit As CustomRowCellEditEventHandler
-        Public Event CustomRowCellEditForEditing As CustomRowCellEditEventHandler
         Public Event PopupMenuShowing As PopupMenuShowingEventHandler
         Public Event ColumnWidthChanged As ColumnEventHandler
         Public Event TopRowChanged As EventHandler
-        Public Event RowCountChanged As EventHandler
 
         Friend Sub OnCellValueChanged(rowHandle As Integer, c As GridColumn, value As Object)
             RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, c, value))

@@ -351,40 +351,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Delegate Sub RowIndicatorCustomDrawEventHandler(sender As Object, e As RowIndicatorCustomDrawEventArgs)
 
-    Public Class RowObjectCustomDrawEventArgs
-        Inherits EventArgs
-
-        Public Sub New(g As Graphics, bounds As Rectangle, rowHandle As Integer, appearance As AppearanceObject)
-            Me.Graphics = g
-            Me.Bounds = bounds
-            Me.RowHandle = rowHandle
-            Me.Appearance = appearance
-            Cache = New DevExpress.Utils.Drawing.GraphicsCache(g)
-        End Sub
-
-        Public ReadOnly Property Graphics As Graphics
-        Public ReadOnly Property Cache As DevExpress.Utils.Drawing.GraphicsCache
-        Public ReadOnly Property Bounds As Rectangle
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Appearance As AppearanceObject
-        Public Property Handled As Boolean
-    End Class
-
-    Public Delegate Sub RowObjectCustomDrawEventHandler(sender As Object, e As RowObjectCustomDrawEventArgs)
-
-    Public Class FooterCellCustomDrawEventArgs
-        Inherits RowObjectCustomDrawEventArgs
-
-        Public Sub New(g As Graphics, bounds As Rectangle, column As GridColumn, appearance As AppearanceObject)
-            MyBase.New(g, bounds, GridControl.InvalidRowHandle, appearance)
-            Me.Column = column
-        End Sub
-
-        Public ReadOnly Property Column As GridColumn
-    End Class
-
-    Public Delegate Sub FooterCellCustomDrawEventHandler(sender As Object, e As FooterCellCustomDrawEventArgs)
-
     Public Enum GridMenuType
         User
         Summary
@@ -448,9 +414,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Public Class EditFormValidateEditorEventArgs
         Inherits DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs
 
-        Public Sub New(value As Object)
+        Public Sub New(value As Object, column As GridColumn)
             MyBase.New(value)
+            Me.Column = column
         End Sub
+
+        Public ReadOnly Property Column As GridColumn
     End Class
 
     Public Class IndicatorObjectInfoArgs

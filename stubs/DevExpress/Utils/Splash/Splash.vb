@@ -186,7 +186,7 @@ Namespace DevExpress.XtraSplashScreen
                 mForm.TopMost = True
                 mForm.Show()
             End If
-            mForm.Refresh()
+            PaintNow(mForm)
             sActive = Me
         End Sub
 
@@ -207,11 +207,20 @@ Namespace DevExpress.XtraSplashScreen
             If w Is Nothing OrElse w.IsDisposed Then Return
             If w.InvokeRequired Then
                 w.BeginInvoke(New MethodInvoker(Sub()
-                                                    action(w) : w.Refresh()
+                                                    action(w) : PaintNow(w)
                                                 End Sub))
             Else
-                action(w) : w.Refresh()
+                action(w) : PaintNow(w)
             End If
+        End Sub
+
+        ''' <summary>Paints a control and its children at once: the caller goes on working on this thread without pumping messages.</summary>
+        Private Shared Sub PaintNow(c As Control)
+            c.Invalidate()
+            c.Update()
+            For Each child As Control In c.Controls
+                PaintNow(child)
+            Next
         End Sub
 
         Public Sub SetWaitFormCaption(caption As String)
