@@ -489,7 +489,8 @@ GO
 CREATE TABLE dbo.[Log_DangKy_TC] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Date] DATETIME,
-    [ID_sv] NVARCHAR(50)
+    [ID_sv] NVARCHAR(50),
+    [Noidung] NVARCHAR(MAX)
 )
 GO
 
@@ -1229,7 +1230,7 @@ GO
 CREATE TABLE dbo.[Plan_KeHoachMonLuaChonThanhPhanMon] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [He_so] FLOAT,
-    [Loai_tiet] INT,
+    [Loai_tiet] NVARCHAR(100),
     [Ten_loai_tiet] NVARCHAR(500)
 )
 GO
@@ -1237,7 +1238,7 @@ GO
 CREATE TABLE dbo.[Plan_KeHoachMonLuaChonTongTiet] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [He_so] FLOAT,
-    [Loai_tiet] INT,
+    [Loai_tiet] NVARCHAR(100),
     [Ten_loai_tiet] NVARCHAR(500)
 )
 GO

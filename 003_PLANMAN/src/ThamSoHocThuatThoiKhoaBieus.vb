@@ -256,6 +256,12 @@ Module ThamSoHocThuatThoiKhoaBieus
         Public Property ID_co_so As Integer
         Public Property ID_phong As Integer
         Public Property Suc_chua As Integer
+        ''' <summary>The room's training site (dmPhongHoc.ID_co_so refers to dmCoSoDaoTao).</summary>
+        Public ReadOnly Property ID_co_so_dao_tao As Integer
+            Get
+                Return ID_co_so
+            End Get
+        End Property
         Public Property Ty_le As Integer
     End Class
 

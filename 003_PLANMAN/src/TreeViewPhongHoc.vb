@@ -57,7 +57,7 @@ Public Class TreeViewPhongHoc
         RaiseEvent TreeNodeSelected_()
     End Sub
 
-    Public Sub HienThi_TELVILIOTreeView()
+    Public Sub HienThi_ESSTreeView()
         If trvPhong IsNot Nothing Then
             Dim sSQL As String
             sSQL = "SELECT DISTINCT a.ID_co_so, a.ID_nha, a.ID_tang, a.So_phong, a.ID_phong, b.Ten_co_so, d.Ten_nha, c.Ma_tang, c.Ten_tang " & vbNewLine
@@ -98,7 +98,7 @@ Public Class TreeViewPhongHoc
 
         ' Building a new node only when the site, building or floor ID differs from the previous
         ' row assumes each group's rows are adjacent, which the ORDER BY in
-        ' HienThi_TELVILIOTreeView provides. Zero means "no previous row", so the first row always
+        ' HienThi_ESSTreeView provides. Zero means "no previous row", so the first row always
         ' opens new nodes.
         For Each objit In mdtPhongHoc.Rows
             If mID_co_so_old <> objit("ID_co_so") Then
@@ -267,4 +267,21 @@ Public Class TreeViewPhongHoc
             Thongbao(ex.ToString)
         End Try
     End Sub
+    ''' <summary>Selects the floor node of the given site, building and floor (AfterSelect then raises
+    ''' TreeNodeSelected_); False when the tree has no such floor.</summary>
+    Public Function SetNodeSelect(ByVal ID_co_so As Integer, ByVal ID_nha As Integer, ByVal ID_tang As Integer) As Boolean
+        Dim tag As String = ID_co_so & "#" & ID_nha & "#" & ID_tang
+        For Each nCoSo As TreeNode In trvPhong.Nodes
+            For Each nNha As TreeNode In nCoSo.Nodes
+                For Each nTang As TreeNode In nNha.Nodes
+                    If CStr(nTang.Tag) = tag Then
+                        trvPhong.SelectedNode = nTang
+                        nTang.EnsureVisible()
+                        Return True
+                    End If
+                Next
+            Next
+        Next
+        Return False
+    End Function
 End Class

@@ -17,13 +17,13 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             ' The service address depends on gMa_truong. Any other code leaves _url empty and
             ' stops at the check below.
             If (gMa_truong = "PELLEFEN") Then
-                _url = "http://203.0.113.10:90/api/schedule/start"
+                _url = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
             ElseIf (gMa_truong = "SOLVIVAN") Then
-                _url = "http://203.0.113.11:166/api/schedule/start"
+                _url = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
             ElseIf (gMa_truong = "IXNOREX") Then
-                _url = "http://203.0.113.12:85/api/schedule/start"
+                _url = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
             ElseIf (gMa_truong = "DEMO") Then
-                _url = "http://203.0.113.11:324/api/schedule/start"
+                _url = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
             End If
             If _url = "" Then
                 MessageBox.Show("Không xác định được mã trường của bạn để thực hiện xếp tự động! Liên hệ với kỹ thuật", "Xác nhận", MessageBoxButtons.OK, MessageBoxIcon.Question)
@@ -64,13 +64,13 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 SplashScreenManager.Default.SetWaitFormDescription("Đang xếp thời khóa biểu ...")
                 Dim _url = ""
                 If (gMa_truong = "PELLEFEN") Then
-                    _url = "http://203.0.113.10:90/api/schedule/start"
+                    _url = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
                 ElseIf (gMa_truong = "SOLVIVAN") Then
-                    _url = "http://203.0.113.11:166/api/schedule/start"
+                    _url = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
                 ElseIf (gMa_truong = "IXNOREX") Then
-                    _url = "http://203.0.113.12:85/api/schedule/start"
+                    _url = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
                 ElseIf (gMa_truong = "DEMO") Then
-                    _url = "http://203.0.113.11:324/api/schedule/start"
+                    _url = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
                 End If
                 If _url = "" Then
                     MessageBox.Show("Không xác định được mã trường của bạn để thực hiện xếp tự động! Liên hệ với kỹ thuật", "Xác nhận", MessageBoxButtons.OK, MessageBoxIcon.Question)

@@ -24,13 +24,13 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
             'Kiem tra xem có phải là 1 trường đã xếp app chưa
             If gMa_truong = "PELLEFEN" Then
-                link_xapTKB_Api = "http://203.0.113.1:90/api/schedule/start"
+                link_xapTKB_Api = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
             ElseIf (gMa_truong = "SOLVIVAN") Then
-                link_xapTKB_Api = "http://203.0.113.2:166/api/schedule/start"
+                link_xapTKB_Api = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
             ElseIf (gMa_truong = "IXNOREX") Then
-                link_xapTKB_Api = "http://203.0.113.3:85/api/schedule/start"
+                link_xapTKB_Api = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
             ElseIf (gMa_truong = "DEMO") Then
-                link_xapTKB_Api = "http://203.0.113.2:324/api/schedule/start"
+                link_xapTKB_Api = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
             End If
 
             ' An unknown school code stops here, before any request is sent; Finally still closes
@@ -81,13 +81,13 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
                 'Kiem tra xem có phải là 1 trường đã xếp app chưa
                 If gMa_truong = "PELLEFEN" Then
-                    link_xapTKB_Api = "http://203.0.113.1:90/api/schedule/start"
+                    link_xapTKB_Api = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
                 ElseIf (gMa_truong = "SOLVIVAN") Then
-                    link_xapTKB_Api = "http://203.0.113.2:166/api/schedule/start"
+                    link_xapTKB_Api = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
                 ElseIf (gMa_truong = "IXNOREX") Then
-                    link_xapTKB_Api = "http://203.0.113.3:85/api/schedule/start"
+                    link_xapTKB_Api = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
                 ElseIf (gMa_truong = "DEMO") Then
-                    link_xapTKB_Api = "http://203.0.113.2:324/api/schedule/start"
+                    link_xapTKB_Api = System.Configuration.ConfigurationManager.AppSettings("SchedulingApi")
                 End If
 
                 If (link_xapTKB_Api = "") Then

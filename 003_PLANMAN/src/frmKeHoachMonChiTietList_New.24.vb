@@ -13,7 +13,7 @@ Imports TorvoLor
 Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.Grid
 Imports Newtonsoft.Json
-Imports ESSConnect.HttpConnect
+Imports ESSConnect
 Imports DevExpress.XtraSplashScreen
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraLayout.Utils

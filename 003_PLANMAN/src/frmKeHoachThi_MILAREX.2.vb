@@ -125,8 +125,8 @@ Partial Public Class frmKeHoachThi_MILAREX
                                   " INNER JOIN PLAN_KeHoachNam b ON a.ID_kh=b.ID_kh" & _
                                   " INNER JOIN PLAN_KeHOachKy c ON b.Nam_hoc=c.Nam_hoc" & _
                                   " AND Tu_tuan<=Tuan_thu AND Den_Tuan>=Tuan_thu" & _
-                                  " WHERE b.Nam_hoc='" & frmOpen.cmbNam_hoc.Text.Trim.Replace("'", "''") & "'" & _
-                                  " AND Hoc_ky=" & Val(frmOpen.cmbHoc_ky.Text.Trim) & _
+                                  " WHERE b.Nam_hoc='" & frmOpen.Nam_hoc.Trim.Replace("'", "''") & "'" & _
+                                  " AND Hoc_ky=" & frmOpen.Hoc_ky & _
                                   " ORDER BY Tuan_thu")
             FillCombo(cmbTu_tuan, dt)
 
@@ -136,8 +136,8 @@ Partial Public Class frmKeHoachThi_MILAREX
                                  " INNER JOIN PLAN_KeHoachNam b ON a.ID_kh=b.ID_kh" & _
                                  " INNER JOIN PLAN_KeHOachKy c ON b.Nam_hoc=c.Nam_hoc" & _
                                  " AND Tu_tuan<=Tuan_thu AND Den_Tuan>=Tuan_thu" & _
-                                 " WHERE b.Nam_hoc='" & frmOpen.cmbNam_hoc.Text.Trim.Replace("'", "''") & "'" & _
-                                 " AND Hoc_ky=" & Val(frmOpen.cmbHoc_ky.Text.Trim) & _
+                                 " WHERE b.Nam_hoc='" & frmOpen.Nam_hoc.Trim.Replace("'", "''") & "'" & _
+                                 " AND Hoc_ky=" & frmOpen.Hoc_ky & _
                                  " ORDER BY Tuan_thu")
             ' The same query runs again, so this combo gets its own table.
             FillCombo(cmbDen_tuan, dt_den)
@@ -148,8 +148,8 @@ Partial Public Class frmKeHoachThi_MILAREX
             dt_mon = mBll.LoadDanhMuc("SELECT DISTINCT a.ID_mon,Ten_mon + ' ('+ Ky_hieu +')' AS Ten_mon" & _
                                      " FROM MARK_MonHoc a" & _
                                      " INNER JOIN PLAN_KeHoachMon b ON a.ID_mon=b.ID_mon" & _
-                                     " WHERE Hoc_ky=" & Val(frmOpen.cmbHoc_ky.Text.Trim) & _
-                                     " AND Nam_hoc='" & frmOpen.cmbNam_hoc.Text.Trim.Replace("'", "''") & "'" & _
+                                     " WHERE Hoc_ky=" & frmOpen.Hoc_ky & _
+                                     " AND Nam_hoc='" & frmOpen.Nam_hoc.Trim.Replace("'", "''") & "'" & _
                                      " ORDER BY Ten_mon")
             FillCombo(cmbID_mon, dt_mon)
 
@@ -159,8 +159,8 @@ Partial Public Class frmKeHoachThi_MILAREX
                                            " INNER JOIN PLAN_KeHoachNam b ON a.ID_kh=b.ID_kh" & _
                                            " INNER JOIN PLAN_KeHOachKy c ON b.Nam_hoc=c.Nam_hoc" & _
                                            " AND Tu_tuan<=Tuan_thu AND Den_Tuan>=Tuan_thu" & _
-                                           " WHERE b.Nam_hoc='" & frmOpen.cmbNam_hoc.Text.Trim.Replace("'", "''") & "'" & _
-                                           " AND Hoc_ky=" & Val(frmOpen.cmbHoc_ky.Text.Trim) & _
+                                           " WHERE b.Nam_hoc='" & frmOpen.Nam_hoc.Trim.Replace("'", "''") & "'" & _
+                                           " AND Hoc_ky=" & frmOpen.Hoc_ky & _
                                            " ORDER BY Tuan_thu")
             FillCombo(cmbID_kh_tuan_ketthuc, dt_den_kethuc)
 
@@ -168,10 +168,10 @@ Partial Public Class frmKeHoachThi_MILAREX
             mID_lops = frmOpen.mdsID_lops
             ' A filter is copied only when its dialog field is not blank; otherwise the previous
             ' value is kept.
-            If frmOpen.cmbKhoa_hoc.Text.Trim <> "" Then mKhoa_hoc = frmOpen.cmbKhoa_hoc.Text
-            If frmOpen.cmbID_he.Text.Trim <> "" Then mID_he = frmOpen.cmbID_he.SelectedValue
-            If frmOpen.cmbID_khoa.Text.Trim <> "" Then mID_khoa = frmOpen.cmbID_khoa.SelectedValue
-            If frmOpen.cmbID_chuyen_nganh.Text.Trim <> "" Then mID_chuyen_nganh = frmOpen.cmbID_chuyen_nganh.SelectedValue
+            If frmOpen.Khoa_hoc <> 0 Then mKhoa_hoc = frmOpen.Khoa_hoc
+            If frmOpen.ID_he <> 0 Then mID_he = frmOpen.ID_he
+            If frmOpen.ID_khoa <> 0 Then mID_khoa = frmOpen.ID_khoa
+            If frmOpen.ID_chuyen_nganh <> 0 Then mID_chuyen_nganh = frmOpen.ID_chuyen_nganh
 
             ' frm keeps the dialog so HienThi can read Hoc_ky, Nam_hoc and ID_kh after the load.
             frm = frmOpen

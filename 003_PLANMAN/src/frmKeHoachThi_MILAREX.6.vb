@@ -308,7 +308,7 @@ Partial Public Class frmKeHoachThi_MILAREX
                 _title = "ĐƠN VỊ : " & cmbID_bo_mon.Text
             End If
 
-            Dim rpt As rptKeHoachMonChiTiet_MauMoi = New rptKeHoachMonChiTiet_MauMoi(dtCt, _source, _header, _title, dtK)
+            Dim rpt As rptKeHoachMonChiTiet = New rptKeHoachMonChiTiet(dtCt, _source, _header, _title, dtK)
             rpt.ShowPreview()
 
         Catch

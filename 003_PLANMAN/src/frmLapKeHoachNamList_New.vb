@@ -799,7 +799,7 @@ Public Class frmLapKeHoachNamList_New
         End Try
     End Sub
     Private Sub btnQuanLyKyHieu_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnQuanLyKyHieu.ItemClick
-        Dim frm As New ESSUtility.lorlaVia_DMKeHoach_KyHieu
+        Dim frm As New lorlaVia_DMKeHoach_KyHieu
         frm.ShowDialog()
         ' The main grid's week colours also come from mdtKyHieu, so reloading it here changes
         ' those colours on the next paint.

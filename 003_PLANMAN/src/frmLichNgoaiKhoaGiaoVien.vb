@@ -389,7 +389,7 @@ Public Class frmLichNgoaiKhoaGiaoVien
     End Sub
     Public Shared Sub Format_fix_region(ByVal fg As C1.Win.C1FlexGrid.C1FlexGrid)
         fg.Styles.Fixed.BackColor = Color.PowderBlue
-        fg.Styles.Fixed.Font = New Drawing.Font("Arial", 10, FontStyle.Regular)
+        fg.Styles.Fixed.Font = New System.Drawing.Font("Arial", 10, FontStyle.Regular)
         fg.Styles.Fixed.TextAlign = C1.Win.C1FlexGrid.TextAlignEnum.CenterCenter
     End Sub
 End Class

@@ -81,7 +81,7 @@ Public Class frmPhanPhongHocThucHanh
                 If cmbCa_hoc.SelectedIndex >= 0 Then
                     ' Compares the text of eCA_HOC at the combo index with Ca_hoc, so the combo's
                     ' item order must follow eCA_HOC.
-                    If dt.Rows(i)("ID_phong").ToString = dtLop.Rows(j)("ID_phong").ToString And eCA_HOC(cmbCa_hoc.SelectedIndex).ToString = dtLop.Rows(j)("Ca_hoc").ToString Then
+                    If dt.Rows(i)("ID_phong").ToString = dtLop.Rows(j)("ID_phong").ToString And CType(cmbCa_hoc.SelectedIndex, eCA_HOC).ToString = dtLop.Rows(j)("Ca_hoc").ToString Then
                         dt.Rows(i)("Phan_vao_lop") += dtLop.Rows(j)("Ten_lop").ToString + ".T" + dtLop.Rows(j)("Top_thu").ToString + " "
                     End If
                 Else
@@ -135,7 +135,7 @@ Public Class frmPhanPhongHocThucHanh
         dtLop.Sort = "So_sv DESC"
         ' This replaces any program or cohort filter on the group view. The sort and filter stay
         ' on both views after the method returns.
-        dtLop.RowFilter = "Ca_hoc='" & eCA_HOC(Ca_hoc).ToString & "'"
+        dtLop.RowFilter = "Ca_hoc='" & CType(Ca_hoc, eCA_HOC).ToString & "'"
         dtPhong.Sort = "Suc_chua DESC"
 
 
@@ -172,7 +172,7 @@ Public Class frmPhanPhongHocThucHanh
         Dim dt As DataTable = fgTop.DataSource.Table
         For i = 0 To dt.Rows.Count - 1
             If cmbCa_hoc.SelectedIndex >= 0 Then
-                If dt.Rows(i)("ID_phong").ToString = ID_phong.ToString And eCA_HOC(cmbCa_hoc.SelectedIndex).ToString = dt.Rows(i)("Ca_hoc").ToString Then
+                If dt.Rows(i)("ID_phong").ToString = ID_phong.ToString And CType(cmbCa_hoc.SelectedIndex, eCA_HOC).ToString = dt.Rows(i)("Ca_hoc").ToString Then
                     If Thongbao("Phòng này đã phân cho lớp: " + dt.Rows(i)("Ten_lop").ToString + ". Bạn có phân tiếp không?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
                         Return True
                     Else
@@ -290,7 +290,7 @@ Public Class frmPhanPhongHocThucHanh
                     sFil += " AND Khoa_hoc=" + cmbKhoa_hoc.SelectedValue.ToString
                 End If
                 If cmbCa_hoc.SelectedIndex >= 0 Then
-                    sFil += " AND Ca_hoc='" & eCA_HOC(cmbCa_hoc.SelectedIndex).ToString + "'"
+                    sFil += " AND Ca_hoc='" & CType(cmbCa_hoc.SelectedIndex, eCA_HOC).ToString + "'"
                 End If
 
                 dv.RowFilter = sFil

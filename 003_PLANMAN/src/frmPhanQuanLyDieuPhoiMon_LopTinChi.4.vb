@@ -1,3 +1,4 @@
+Imports ESSConnect
 Imports ESSConnect.Connect
 Imports ESS.Objects
 Imports ESSConnect.CacheConnect

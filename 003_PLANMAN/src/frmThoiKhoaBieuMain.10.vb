@@ -193,7 +193,7 @@ Partial Public Class frmThoiKhoaBieuMain
 
     Private Sub cmdTaoSuKienTuan_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTaoSuKienTuan.Click
         Try
-            CapNhat_SuKien_ConThieu_Tuan_MellaTo_TheoTuan()
+            CapNhat_SuKien_ConThieu_Tuan_HocVienBaoChi_TheoTuan()
             ' Re-runs the week selection handler so the form shows the newly created events.
             cmbTuan_SelectedIndexChanged(sender, e)
 

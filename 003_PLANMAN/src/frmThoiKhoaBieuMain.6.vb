@@ -176,7 +176,7 @@ Partial Public Class frmThoiKhoaBieuMain
     ''' </summary>
     Private Sub cmdTaoSuKien_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTaoSuKien.Click
         Try
-            CapNhat_SuKien_ConThieu_Tuan_HocVienBaoChi()
+            CapNhat_SuKien_ConThieu_Tuan_MellaTo()
             CapNhat_SuKien_ConThieu_Tuan_TH()
             cmbTuan_SelectedIndexChanged(sender, e)
             Thongbao("Tạo sự kiện thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

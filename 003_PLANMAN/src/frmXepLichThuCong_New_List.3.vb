@@ -421,4 +421,9 @@ Partial Public Class frmXepLichThuCong_New_List
 
     End Sub
 
+    ''' <summary>The week number as shown here; the scheduler's numbering is the same, as in frmXepLichThuCong_New_ListVALLALIN.</summary>
+    Public Function ConvertTuanThu_OISP_ToNamViet(ByVal Tuan_thu As Integer) As Integer
+        Return Tuan_thu
+    End Function
+
 End Class

@@ -344,4 +344,15 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
         End Try
     End Sub
 
+    ''' <summary>The Vietnamese word for a number from 0 to 10 (weekday names: 2 is "Hai"); other numbers as digits.</summary>
+    Private Shared Function NumberToVietnameseWords(ByVal so As Integer) As String
+        Dim words As String() = {"Không", "Một", "Hai", "Ba", "Tư", "Năm", "Sáu", "Bảy", "Tám", "Chín", "Mười"}
+        Return If(so >= 0 AndAlso so < words.Length, words(so), so.ToString())
+    End Function
+
+    ''' <summary>The whole numbers from tu to den joined by commas, e.g. 3 to 5 gives "3,4,5".</summary>
+    Private Shared Function GenerateIncreasingNumbers(ByVal tu As Integer, ByVal den As Integer) As String
+        Return String.Join(",", Enumerable.Range(tu, Math.Max(0, den - tu + 1)))
+    End Function
+
 End Class

@@ -77,4 +77,39 @@ Partial Public Class lorlaVia_ViewThongKeGiangVien
         End Try
     End Sub
 
+    Private Sub LoadThongKeThu(Json As String)
+        VeThongKe(Json, "Thu", chartDonutThus, chartLineThus, "Các thứ giảng dạy")
+    End Sub
+
+    Private Sub LoadThongKeTiet(Json As String)
+        VeThongKe(Json, "Tiet", chartDonutTiets, chartLineTiets, "Các tiết giảng dạy")
+    End Sub
+
+    Private Sub LoadThongKeMon(Json As String)
+        VeThongKe(Json, "Ky_hieu", chartDonutMons, chartLineMons, "Các môn giảng dạy")
+    End Sub
+
+    ''' <summary>
+    ''' Draws a statistic stored as JSON ({"Data": [{field: label, "So_lan": n}, ...]}) as bars in
+    ''' the first chart and a line in the second. Empty or null JSON leaves both charts as they are.
+    ''' </summary>
+    Friend Shared Sub VeThongKe(ByVal Json As String, ByVal field As String, ByVal chartBar As DevExpress.XtraCharts.ChartControl,
+                                ByVal chartLine As DevExpress.XtraCharts.ChartControl, ByVal title As String)
+        Dim o = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Newtonsoft.Json.Linq.JObject)(Json)
+        If o Is Nothing OrElse o("Data") Is Nothing Then Return
+        For Each chart In {chartBar, chartLine}
+            chart.Series.Clear()
+            Dim serie As New DevExpress.XtraCharts.Series(field, If(chart Is chartBar, DevExpress.XtraCharts.ViewType.Bar, DevExpress.XtraCharts.ViewType.Line))
+            serie.ArgumentScaleType = DevExpress.XtraCharts.ScaleType.Qualitative
+            serie.LabelsVisibility = DevExpress.Utils.DefaultBoolean.True
+            For Each item In o("Data")
+                serie.Points.Add(New DevExpress.XtraCharts.SeriesPoint(item(field).ToString(), New Double() {CDbl(item("So_lan"))}))
+            Next
+            chart.Series.Add(serie)
+            chart.Titles.Clear()
+            chart.Titles.Add(New DevExpress.XtraCharts.ChartTitle With {.Text = title, .Font = New Font("time new roman", 12, FontStyle.Bold)})
+            chart.Legend.Visibility = DevExpress.Utils.DefaultBoolean.False
+        Next
+    End Sub
+
 End Class

@@ -75,4 +75,17 @@ Partial Public Class lorlaVia_ViewThongKeMon
 
         End Try
     End Sub
+
+    Private Sub LoadThongKeThu(Json As String)
+        lorlaVia_ViewThongKeGiangVien.VeThongKe(Json, "Thu", chartDonutThus, chartLineThus, "Các thứ học")
+    End Sub
+
+    Private Sub LoadThongKeTiet(Json As String)
+        lorlaVia_ViewThongKeGiangVien.VeThongKe(Json, "Tiet", chartDonutTiets, chartLineTiets, "Các tiết học")
+    End Sub
+
+    Private Sub LoadThongKePhong(Json As String)
+        lorlaVia_ViewThongKeGiangVien.VeThongKe(Json, "So_phong", chartDonutMons, chartLineMons, "Các phòng học")
+    End Sub
+
 End Class

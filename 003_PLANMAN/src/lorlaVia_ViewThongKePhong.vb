@@ -69,4 +69,16 @@ Public Class lorlaVia_ViewThongKePhong
         End Try
     End Sub
 
+    Private Sub LoadThongKeThu(Json As String)
+        lorlaVia_ViewThongKeGiangVien.VeThongKe(Json, "Thu", chartDonutThus, chartLineThus, "Các thứ sử dụng")
+    End Sub
+
+    Private Sub LoadThongKeTiet(Json As String)
+        lorlaVia_ViewThongKeGiangVien.VeThongKe(Json, "Tiet", chartDonutTiets, chartLineTiets, "Các tiết sử dụng")
+    End Sub
+
+    Private Sub LoadThongKeMon(Json As String)
+        lorlaVia_ViewThongKeGiangVien.VeThongKe(Json, "Ky_hieu", chartDonutMons, chartLineMons, "Các môn học")
+    End Sub
+
 End Class

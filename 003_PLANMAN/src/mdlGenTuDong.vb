@@ -174,16 +174,6 @@ Module mdlGenTuDong
     End Function
 
     ''' <summary>
-    ''' One generator is kept in a Static local because System.Random instances created in quick
-    ''' succession share a clock seed and repeat their values. Max is exclusive, so Random(0, n) is
-    ''' always a valid index into n items.
-    ''' </summary>
-    Public Function Random(ByVal Min As Integer, ByVal Max As Integer) As Integer
-        Static Generator As System.Random = New System.Random()
-        Return Generator.Next(Min, Max)
-    End Function
-
-    ''' <summary>
     ''' Takes every integer between the smallest and largest Gia_tri in dt and keeps those that pass
     ''' both the minimum and maximum rows' Toan_tu comparisons. One of them is returned at random,
     ''' or 0 when none pass. dt must hold at least one row. Example: a minimum row "&gt;= 2" and a

@@ -164,6 +164,11 @@ Namespace ESSConnect
             Return Fill(spName, CommandTypeOf(spName), params, isCache, CacheExpiryTime)
         End Function
 
+        Public Shared Function SelectTableSP(spName As String, param As SqlParameter, isCache As Boolean,
+                                             Optional CacheExpiryTime As CacheConnect.CacheExpiryTime = CacheConnect.CacheExpiryTime.Default) As DataTable
+            Return Fill(spName, CommandTypeOf(spName), {param}, isCache, CacheExpiryTime)
+        End Function
+
         Public Shared Function SelectTableSP(spName As String, isCache As Boolean,
                                              Optional CacheExpiryTime As CacheConnect.CacheExpiryTime = CacheConnect.CacheExpiryTime.Default) As DataTable
             Return Fill(spName, CommandTypeOf(spName), Nothing, isCache, CacheExpiryTime)

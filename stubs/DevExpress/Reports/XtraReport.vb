@@ -208,8 +208,14 @@ Namespace DevExpress.XtraReports.UI
             ReportExport.WriteXlsx(Me, path, options)
         End Sub
         Public Sub ExportToXlsx(stream As IO.Stream)
+            ExportToXlsx(stream, ExportOptions.Xlsx)
+        End Sub
+        ''' <summary>Writes the workbook into the stream and leaves it at its start, ready to be read back.</summary>
+        Public Sub ExportToXlsx(stream As IO.Stream, options As XlsxExportOptions)
             EnsureDocument()
-            ReportExport.WriteXlsx(Me, stream, ExportOptions.Xlsx)
+            Dim start = If(stream.CanSeek, stream.Position, 0)
+            ReportExport.WriteXlsx(Me, stream, If(options, ExportOptions.Xlsx))
+            If stream.CanSeek Then stream.Position = start
         End Sub
         ''' <summary>The old binary format is not written here: the workbook is written in the xlsx format under the given name.</summary>
         Public Sub ExportToXls(path As String)

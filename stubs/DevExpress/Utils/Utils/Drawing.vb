@@ -7,7 +7,7 @@ Namespace DevExpress.Utils.Drawing
     Public Class GraphicsCache
         Implements IDisposable
         Public ReadOnly Property Graphics As Graphics
-        Private ReadOnly mPens As New Dictionary(Of Color, Pen)
+        Private ReadOnly mPens As New Dictionary(Of Tuple(Of Color, Single), Pen)
         Private ReadOnly mBrushes As New Dictionary(Of Color, SolidBrush)
         Private ReadOnly mOther As New List(Of IDisposable)
 
@@ -19,8 +19,12 @@ Namespace DevExpress.Utils.Drawing
         End Sub
 
         Public Function GetPen(c As Color) As Pen
+            Return GetPen(c, 1)
+        End Function
+        Public Function GetPen(c As Color, width As Single) As Pen
+            Dim key = Tuple.Create(c, width)
             Dim p As Pen = Nothing
-            If Not mPens.TryGetValue(c, p) Then p = New Pen(c) : mPens(c) = p
+            If Not mPens.TryGetValue(key, p) Then p = New Pen(c, width) : mPens(key) = p
             Return p
         End Function
         Public Function GetSolidBrush(c As Color) As Brush
