@@ -55,33 +55,9 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
     Friend WithEvents btnCaiDatTruongDuLieuSuDung_MonChuaChon As DevExpress.XtraBars.BarButtonItem
 
     ''' <summary>
-    ''' There is no initializer, so this is 0 until code assigns it. Any logic that treats 0 as "no
-    ''' round chosen" depends on that default.
-    ''' </summary>
-    Private mID_dot_thi As Integer
-    ''' <summary>
-    ''' This starts at 0 for the same reason as mID_dot_thi.
-    ''' </summary>
-    Private mHoc_ky As Integer
-    ''' <summary>
-    ''' This starts as Nothing, not an empty string. Members such as Length or Trim throw on it
-    ''' until a value is assigned.
-    ''' </summary>
-    Private mNam_hoc As String
-    ''' <summary>
-    ''' Like mNam_hoc, this is Nothing until assigned, so string members cannot be called on it
-    ''' before then.
-    ''' </summary>
-    Private mID_khoa_chon As String
-    ''' <summary>
     ''' This is declared without WithEvents, so no Handles clause can attach to it. Any events it
     ''' raises must be hooked with AddHandler.
     ''' </summary>
     Private gridID_khoa_chon As GridCheckMarksSelection
-    ''' <summary>
-    ''' This is Nothing until assigned, like the other string fields.
-    ''' </summary>
-    Dim mTableFileName_MonChon As String
-    Dim mTableFileName_MonChuaChon As String
 
 End Class

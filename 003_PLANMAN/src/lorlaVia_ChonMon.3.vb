@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports ESS = ESSConnect.Connect
+Imports ESSC = ESSConnect.Connect
 Imports ESS_USER = ESSConnect.UserConnect
 Imports ESS_CACHE = ESSConnect.CacheConnect
 Imports DevExpress.XtraEditors.Controls
@@ -109,11 +109,11 @@ Partial Public Class lorlaVia_ChonMon
                     ' The log entry is written before the deletes, so it stays even if a delete
                     ' fails.
                     SaveLog(701037, LoaiSuKien.Xoa, gobjUser.FullName & " xóa môn " & grvDanhSach.GetFocusedDataRow()!Ten_mon & " khỏi đợt")
-                    ESS.Execute("DELETE TCT_DotThi_Mon WHERE ID_dot_thi_mon = " & grvDanhSach.GetFocusedDataRow()!ID_dot_thi_mon)
+                    ESSC.Execute("DELETE TCT_DotThi_Mon WHERE ID_dot_thi_mon = " & grvDanhSach.GetFocusedDataRow()!ID_dot_thi_mon)
                     ' Room and planned-room rows are keyed by round and subject. This clears them
                     ' for every section of the same subject in this round, not only the focused
                     ' one.
-                    ESS.Execute(String.Format("DELETE TCT_DotThi_Phong WHERE ID_dot_thi = {0} AND ID_mons = {1}" & vbNewLine & "DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", grvDanhSach.GetFocusedDataRow()!ID_dot_thi,
+                    ESSC.Execute(String.Format("DELETE TCT_DotThi_Phong WHERE ID_dot_thi = {0} AND ID_mons = {1}" & vbNewLine & "DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", grvDanhSach.GetFocusedDataRow()!ID_dot_thi,
                                 grvDanhSach.GetFocusedDataRow()!ID_mon))
                 Catch ex As Exception
                 End Try

@@ -49,7 +49,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         End Try
     End Sub
 
-    Private Sub grvLopTinChiLT_DanhSach_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles grvLopTinChiLT_List.CellValueChanged
+    Private Sub grvLopTinChiLT_DanhSach_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles grvLopTinChiLT_List.CellValueChanged
 
         If Loader Then
             Dim Matrix As DataView
@@ -61,7 +61,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
             Dim bFlag As Boolean = False
             ' Only edits from the fourth column on (index 3 and up) trigger the check and save.
             ' Earlier columns are left alone.
-            If e.ColumnIndex >= 3 And grvLopTinChiLT_List.FocusedRowHandle >= 0 Then
+            If e.Column.AbsoluteIndex >= 3 And grvLopTinChiLT_List.FocusedRowHandle >= 0 Then
                 Dim khoi_ky As Integer = grvLopTinChiLT_List.FocusedRowHandle
                 ' The focused row handle is used directly as a position in the bound DataView.
                 Dim idx_sk As Integer = Matrix(khoi_ky)("idx_sk")
