@@ -48,7 +48,7 @@ Partial Public Class frmKeHoachThi_MILAREX
             arrType.Tag = r("ID_bm")
             arrType.Text = r("Bo_mon")
             arrType.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-            Dim dlg As MyDelegate = AddressOf KeHoachThiBoMon
+            Dim dlg As MyDelegate = AddressOf khoaClick
             ' arrType is declared inside the loop, so each lambda captures its own menu item and
             ' passes that department's ID_bm as a string.
             AddHandler arrType.Click, Sub(s As Object, ev As EventArgs) dlg(CStr(arrType.Tag))

@@ -249,7 +249,7 @@ Partial Public Class frmKeHoachThi_MILAREX
 
     Private Sub btnXepPhongThi_Click(sender As System.Object, e As System.EventArgs) Handles btnXepPhongThi.Click
         Try
-            Dim frm As New lorlavia_PhanPhongThi
+            Dim frm As New lorlaVia_ToChucThiChonPhong
             frm.ShowDialog()
         Catch ex As Exception
 

@@ -11,6 +11,7 @@ Imports ESS.Business
 Imports ESS.DBManager
 Imports ESS.Objects
 Imports ESSConnect
+Imports ESSConnect.Connect
 Imports TorvoLor
 Imports ESSUtility
 Imports ESSUtility.Classes

@@ -38,7 +38,7 @@ Public Class lorlaVia_DanhMucCoSo_Item
                 ' VB array bounds are upper indexes, so pars(6) holds seven parameters, 0 through
                 ' 6.
                 Dim pars(6) As SqlParameter
-                pars(0) = New SqlParameter("@ID_co_so", txtMa_co_so.Text.Trim())
+                pars(0) = New SqlParameter("@ID_co_so", mdr("ID_co_so"))
                 pars(1) = New SqlParameter("@Ma_co_so", txtMa_co_so.Text.Trim())
                 pars(2) = New SqlParameter("@Ten_co_so", txtTen_co_so.Text.Trim())
                 pars(3) = New SqlParameter("@Dia_chi", txtDia_chi.Text.Trim())

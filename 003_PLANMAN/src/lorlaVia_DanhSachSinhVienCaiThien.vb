@@ -47,7 +47,7 @@ Public Class lorlaVia_DanhSachSinhVienCaiThien
             grcDanhSach.DataSource = dt
             grcDanhSachChon.DataSource = dtDangKy
         Catch ex As Exception
-            mdlMsg.Thongbao(ex, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 

@@ -279,4 +279,14 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         End If
     End Sub
 
+    ''' <summary>
+    ''' Cho_trong of the term's credit classes becomes So_sv_max less the registrations still held
+    ''' (not cancelled, not withdrawn), as the registration lists count them.
+    ''' </summary>
+    Private Sub Save_ChoTrong_KeHoachKy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Save_ChoTrong_KeHoachKy.Click
+        ESSConnect.Connect.Execute("UPDATE PLAN_LopTinChi_TC SET Cho_trong = ISNULL(So_sv_max, 0) - (SELECT COUNT(d.ID_sv) FROM STU_DanhSachLopTinChi d " &
+            "WHERE d.ID_lop_tc = PLAN_LopTinChi_TC.ID_lop_tc AND d.Rut_bot_hoc_phan = 0 AND d.Huy_dang_ky = 0) " &
+            "WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = @Ky_dang_ky)", New SqlParameter("@Ky_dang_ky", mKy_dang_ky))
+    End Sub
+
 End Class

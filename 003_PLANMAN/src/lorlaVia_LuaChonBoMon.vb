@@ -7,7 +7,7 @@ Public Class lorlaVia_LuaChonBoMon
     Private Sub lorlaVia_LuaChonLopTinChi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Chon starts every row unticked and feeds the tick column.
-            Dim dtDanhSach As DataTable = Connect.SelectTable("SELECT CONVERT(BIT,0) AS Chon, * FROM dmBoMon", False, Connect.CacheConnect.CacheExpiryTime.FiveMinutes)
+            Dim dtDanhSach As DataTable = Connect.SelectTable("SELECT CONVERT(BIT,0) AS Chon, * FROM dmBoMon", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             grcDanhSach.DataSource = dtDanhSach
         Catch ex As Exception
         End Try

@@ -19,10 +19,14 @@ Public Class Dialogs
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal Then Continue For
             Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-            Dim b As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text = mButton)
+            Dim b As Button = AllButtons(f).FirstOrDefault(Function(x) x.Text.Replace("&", "") = mButton)
             If b IsNot Nothing Then b.PerformClick() Else f.Close()
         Next
     End Sub
+
+    Private Shared Function AllButtons(ByVal c As Control) As IEnumerable(Of Button)
+        Return c.Controls.OfType(Of Button)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(x) AllButtons(x)))
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         mTimer.Stop()

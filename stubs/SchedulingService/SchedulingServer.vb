@@ -1,0 +1,127 @@
+' Stand-in for the automatic-timetable web service that frmKeHoachMonChiTietList_New and
+' frmKeHoachMonChiTietListVALLALIN call (POST api/schedule/start with {ID_lop_tcs, Ky_dang_ky}; the reply's
+' Data is the run's ID_tham_so_hoc_hoi, whose rows in Plan_ThamSoHocHoiChiTiet frmThoiKhoaBieu_TuDong_View shows).
+' It places each credit class of the term (or of the listed classes) plainly: one session per five periods a
+' week, in the first free half-day (Monday to Saturday, period 1 or 6) where its lecturer, room and
+' administrative classes are all free; a session with no free half-day gets Thu = -1.
+Imports System.Net
+Imports System.IO
+Imports System.Text
+Imports System.Data.Common
+Imports Newtonsoft.Json
+Imports Newtonsoft.Json.Linq
+
+Namespace SchedulingStandIn
+    Public Class SchedulingServer
+        Private ReadOnly mListener As New HttpListener
+        Private ReadOnly mConnectionString As String
+
+        Public Sub New(prefix As String, connectionString As String)
+            mListener.Prefixes.Add(prefix)
+            mConnectionString = connectionString
+        End Sub
+
+        Public Sub Start()
+            mListener.Start()
+            Threading.Tasks.Task.Run(AddressOf Serve)
+        End Sub
+
+        Public Sub [Stop]()
+            mListener.Close()
+        End Sub
+
+        Private Sub Serve()
+            Do While mListener.IsListening
+                Dim ctx As HttpListenerContext
+                Try
+                    ctx = mListener.GetContext()
+                Catch ex As Exception
+                    Exit Do
+                End Try
+                Dim status As Integer = 200
+                Dim answer As String
+                Try
+                    Dim body As String = New StreamReader(ctx.Request.InputStream, Encoding.UTF8).ReadToEnd()
+                    If ctx.Request.HttpMethod <> "POST" OrElse Not ctx.Request.Url.AbsolutePath.EndsWith("/api/schedule/start") Then
+                        status = 404
+                        answer = ""
+                    Else
+                        Dim req As JObject = JObject.Parse(body)
+                        answer = JsonConvert.SerializeObject(New With {.Data = Schedule(CStr(req("ID_lop_tcs")), CInt(req("Ky_dang_ky"))).ToString()})
+                    End If
+                Catch ex As Exception
+                    status = 500
+                    answer = JsonConvert.SerializeObject(New With {.Data = "", .Message = ex.Message})
+                End Try
+                Dim bytes = Encoding.UTF8.GetBytes(answer)
+                ctx.Response.StatusCode = status
+                ctx.Response.ContentType = "application/json"
+                ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
+                ctx.Response.Close()
+            Loop
+        End Sub
+
+        Private Function Query(cn As DbConnection, sql As String, ParamArray p As Object()) As DataTable
+            Using cmd As DbCommand = cn.CreateCommand()
+                cmd.CommandText = sql
+                For i As Integer = 0 To p.Length - 1 Step 2
+                    Dim prm As DbParameter = cmd.CreateParameter()
+                    prm.ParameterName = CStr(p(i))
+                    prm.Value = If(p(i + 1), DBNull.Value)
+                    cmd.Parameters.Add(prm)
+                Next
+                Dim dt As New DataTable
+                Using rd As DbDataReader = cmd.ExecuteReader()
+                    dt.Load(rd)
+                End Using
+                Return dt
+            End Using
+        End Function
+
+        ''' <summary>Places the classes and writes the run; returns its ID_tham_so_hoc_hoi.</summary>
+        Public Function Schedule(idLopTcs As String, kyDangKy As Integer) As Integer
+            Dim ids As HashSet(Of Integer) = New HashSet(Of Integer)((If(idLopTcs, "")).Split(","c).Where(Function(s) IsNumeric(s)).Select(Function(s) CInt(s)))
+            Using cn As DbConnection = SqlServerStandIn.SqlServerFactory.Instance.CreateConnection()
+                cn.ConnectionString = mConnectionString
+                cn.Open()
+                Dim lop As DataTable = Query(cn, "SELECT l.ID_lop_tc, l.Ten_lop_hp, l.ID_lops, l.ID_cb, l.ID_phong, l.So_tiet_tuan, m.ID_mon FROM PLAN_LopTinChi_TC l " &
+                                                 "JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = @Ky_dang_ky AND ISNULL(l.Huy_lop, 0) = 0 ORDER BY l.ID_lop_tc",
+                                             "@Ky_dang_ky", kyDangKy)
+                Dim run As Integer = CInt(Query(cn, "SELECT ISNULL(MAX(ID_tham_so_hoc_hoi), 0) + 1 AS ID FROM Plan_ThamSoHocHoiChiTiet").Rows(0)(0))
+                Dim busy As New HashSet(Of String)
+                For Each r As DataRow In lop.Rows
+                    If ids.Count > 0 AndAlso Not ids.Contains(CInt(r("ID_lop_tc"))) Then Continue For
+                    Dim owners As New List(Of String) From {"tc" & r("ID_lop_tc").ToString()}
+                    If r("ID_cb").ToString().Trim() <> "" Then owners.Add("cb" & r("ID_cb").ToString().Trim())
+                    If Not IsDBNull(r("ID_phong")) AndAlso CInt(r("ID_phong")) > 0 Then owners.Add("ph" & r("ID_phong").ToString())
+                    owners.AddRange(r("ID_lops").ToString().Split(","c).Where(Function(s) s.Trim() <> "").Select(Function(s) "lop" & s.Trim()))
+                    Dim tiet As Integer = If(IsDBNull(r("So_tiet_tuan")), 0, CInt(r("So_tiet_tuan")))
+                    Dim sessions As Integer = Math.Max(1, CInt(Math.Ceiling(tiet / 5.0)))
+                    For buoi As Integer = 1 To sessions
+                        Dim thu As Integer = -1, tietBatDau As Integer = 0
+                        For Each slot In From t In Enumerable.Range(2, 6) From p In {1, 6} Select t, p
+                            If owners.All(Function(o) Not busy.Contains(o & "|" & slot.t & "|" & slot.p)) Then
+                                thu = slot.t : tietBatDau = slot.p
+                                owners.ForEach(Sub(o) busy.Add(o & "|" & slot.t & "|" & slot.p))
+                                Exit For
+                            End If
+                        Next
+                        Query(cn, "INSERT INTO Plan_ThamSoHocHoiChiTiet (ID_tham_so_hoc_hoi, ID_lop_tc, ten_lop_tc, id_lops, ID_cb, ID_phong, ID_mon, Buoi_hoc, Thu, Tiet) " &
+                                  "VALUES (@run, @ID_lop_tc, @ten, @lops, @cb, @phong, @mon, @buoi, @thu, @tiet)",
+                              "@run", run, "@ID_lop_tc", r("ID_lop_tc"), "@ten", r("Ten_lop_hp"), "@lops", r("ID_lops"), "@cb", r("ID_cb"),
+                              "@phong", r("ID_phong"), "@mon", r("ID_mon"), "@buoi", buoi, "@thu", thu, "@tiet", tietBatDau)
+                    Next
+                Next
+                Return run
+            End Using
+        End Function
+
+        Public Shared Sub Main(args As String())
+            Dim server As New SchedulingServer(If(args.Length > 0, args(0), "http://127.0.0.1:55490/"),
+                                               If(args.Length > 1, args(1), "Host=127.0.0.1;Port=55432;Database=planman;Username=planman;Password=planman"))
+            server.Start()
+            Console.WriteLine("Scheduling stand-in listening")
+            Threading.Thread.Sleep(Threading.Timeout.Infinite)
+        End Sub
+    End Class
+End Namespace
