@@ -970,6 +970,13 @@ CREATE TABLE dbo.[PLAN_ChuyenNganhHep_Mon] (
 )
 GO
 
+CREATE TABLE dbo.[PLAN_CoSoDaoTao] (
+    [ID_co_so] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Ma_co_so] NVARCHAR(200),
+    [Ten_co_so] NVARCHAR(500)
+)
+GO
+
 CREATE TABLE dbo.[PLAN_DangKyDayBu_TC] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_lop_tc] INT,
@@ -1246,6 +1253,30 @@ GO
 CREATE TABLE dbo.[PLAN_KeHoachNam] (
     [ID_kh] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Nam_hoc] NVARCHAR(200)
+)
+GO
+
+CREATE TABLE dbo.[PLAN_KeHoachThi_DotThi_Main] (
+    [ID_dot_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Dot_thi] NVARCHAR(200),
+    [Hoc_ky] INT,
+    [Nam_hoc] NVARCHAR(20)
+)
+GO
+
+CREATE TABLE dbo.[PLAN_KeHoachThi_DotThi_NhomThi] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_dot_thi] INT,
+    [ID_mon] INT,
+    [ID_lop_tc] INT
+)
+GO
+
+CREATE TABLE dbo.[PLAN_KeHoachThi_NhomThi_LopTinChi] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_nhom_thi] INT,
+    [ID_lop] INT,
+    [ID_kh_mon] INT
 )
 GO
 
@@ -1684,7 +1715,8 @@ CREATE TABLE dbo.[Plan_ThamSoHocHoiChiTiet] (
     [ten_lop_tc] NVARCHAR(500),
     [Thu] INT,
     [Tiet] INT,
-    [ID_mon] INT
+    [ID_mon] INT,
+    [ID_lop_tc] INT
 )
 GO
 

@@ -158,7 +158,7 @@ GO
 CREATE PROCEDURE dbo.Plan_chuongtrinhdaotao_loadall_lop
 AS
 BEGIN
-    SELECT CONVERT(BIT, 0) AS Chon, CONVERT(BIT, 0) AS Chon_1, l.ID_lop, l.Ten_lop, l.Khoa_hoc, l.Nien_khoa, l.Ra_truong, l.ID_he, l.ID_khoa,
+    SELECT l.ID_lop, l.Ten_lop, l.Khoa_hoc, l.Nien_khoa, l.Ra_truong, l.ID_he, l.ID_khoa,
            l.ID_chuyen_nganh, l.ID_co_so_dt, l.So_sv, l.ID_dt, h.Ten_he, k.Ten_khoa, cn.Chuyen_nganh
     FROM dbo.STU_Lop l
     LEFT JOIN dbo.dmHe h ON h.ID_he = l.ID_he

@@ -9,9 +9,11 @@ Public Class TreeViewChuyenNganh
 
     Public Sub Load_TreeView_ChuyenNganh(ByVal Ra_truong As Boolean)
         Dim dv As DataView = New Lop_BLL().Danh_sach_lop.DefaultView
-        dv.RowFilter = "Ra_truong=" & If(Ra_truong, 1, 0)
+        dv.RowFilter = "ISNULL(Ra_truong, False) = " & Ra_truong.ToString
+        ' TreeView_Lop opens a new node whenever programme, intake or specialisation changes.
+        dv.Sort = "ID_he, Khoa_hoc, ID_chuyen_nganh, Ten_lop"
         dtLop = dv.ToTable()
-        HienThi_ESSTreeView()
+        TreeView_Lop(trvLop, dtLop)
     End Sub
 
     ''' <summary>

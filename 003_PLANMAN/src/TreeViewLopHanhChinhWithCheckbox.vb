@@ -137,7 +137,7 @@ Public Class TreeViewLopHanhChinhWithCheckbox
     ''' ID_he, then Khoa_hoc, then ID_chuyen_nganh. A group value that reappears after another one
     ''' gets a second, duplicate node.
     ''' </summary>
-    Private Sub TreeView_Lop(ByVal trvLop As TreeView, ByVal dtLop As DataTable, Optional ByVal SelectAll As Boolean = False)
+    Protected Sub TreeView_Lop(ByVal trvLop As TreeView, ByVal dtLop As DataTable, Optional ByVal SelectAll As Boolean = False)
         trvLop.Nodes.Clear()
         Dim ID_he_last As Integer = 0
         Dim Khoa_hoc_last As Integer = 0

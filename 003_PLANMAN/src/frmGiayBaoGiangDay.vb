@@ -154,7 +154,7 @@ Public Class frmGiayBaoGiangDay
 
     Private Sub InGiayBaoGiangDayBoMon()
         Try
-            Dim objForm As New frmReportView_Old
+            Dim objForm As New frmReportView
             ' The report gets the view's whole Table, so the combo filters do not narrow the
             ' printed rows.
             Dim mdt As DataTable = fg.DataSource.Table

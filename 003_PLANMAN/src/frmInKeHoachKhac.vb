@@ -23,7 +23,7 @@ Public Class frmInKeHoachKhac
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click
         Try
             Dim clsBLL As New Xep_ThoiKhoaBieu_BLL
-            Dim rpView As New frmReportView_Old
+            Dim rpView As New frmReportView
             ' If no item is selected, SelectedValue is Nothing and CInt turns it into 0, so the
             ' query still runs.
             Dim tbl As DataTable = clsBLL.getLichNgoaiKhoa_Nam(CInt(cmbKe_hoach_khac.SelectedValue), mNam_hoc)

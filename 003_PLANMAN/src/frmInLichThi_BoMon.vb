@@ -24,7 +24,7 @@ Public Class frmInLichThi_BoMon
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click
         Try
             Dim clsBLL As New Xep_ThoiKhoaBieu_BLL
-            Dim rpView As New frmReportView_Old
+            Dim rpView As New frmReportView
             Dim tbl As DataTable = clsBLL.getLichThi_TungBM_HKNam(CInt(cmbKe_hoach_khac.SelectedValue), mHoc_ky, mNam_hoc)
             ' The integer is concatenated as text: with Hoc_ky 1 this reads "...HỌC KỲ 1 NĂM HỌC "
             ' followed by Nam_hoc.

@@ -253,7 +253,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
     End Sub
     Private Sub InKeHoachHocKy()
         Try
-            Dim _rpt As New frmReportView_Old
+            Dim _rpt As New frmReportView
             Dim dt As DataTable = mkhMonCT.Baocao_KehoachMon_Chitiet_Report(mID_khs, mHoc_ky, mNam_hoc, mdsID_lops, Tu_tuan, Den_tuan, mID_he, mKhoa_hoc)
             ' "1=1" lets every optional clause start with " And". Only lookups holding a number
             ' add a condition.

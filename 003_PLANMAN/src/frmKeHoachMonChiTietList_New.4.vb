@@ -381,9 +381,9 @@ WHERE b.ID_kh IN (" & mID_kh & ") "
     Private Sub InKeHoachHocKy()
         Try
 
-            Dim fReport As frmReportView_Old
+            Dim fReport As frmReportView
             Dim dtReport, dtTuan As DataTable
-            fReport = New frmReportView_Old
+            fReport = New frmReportView
 
             dtReport = mkhMonCT.Baocao_KehoachMon_Chitiet_Report(mID_kh, mHoc_ky, mNam_hoc, mdsID_lops, mTu_tuan, mDen_tuan, mID_he, mKhoa_hoc)
             ' Starting from "1=1" lets every optional clause begin with "And". A lookup without a

@@ -410,7 +410,7 @@ Public Class frmKeHoachMonChiTiet_Xuat_TKB
     End Sub
     Private Sub InKeHoachHocKy()
         Try
-            Dim frm As New frmReportView_Old
+            Dim frm As New frmReportView
             Dim dt As DataTable = mkhMonCT.Baocao_KehoachMon_Chitiet_Report(mID_kh, mHoc_ky, mNam_hoc, mdsID_lops, Tu_tuan, Den_tuan, mID_he, mKhoa_hoc)
             Dim Filter As String = "1=1"
             ' Same filter as the combo handlers, applied to the report data so it prints the rows

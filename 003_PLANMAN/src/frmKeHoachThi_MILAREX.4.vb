@@ -14,7 +14,7 @@ Partial Public Class frmKeHoachThi_MILAREX
     End Sub
     Private Sub InKeHoachHocKy()
         Try
-            Dim frm As New frmReportView_Old
+            Dim frm As New frmReportView
             Dim khoahoc As Integer = 0
             If cmbKhoa_hoc.Text <> "" Then khoahoc = CInt(cmbKhoa_hoc.Text)
             Dim dt As DataTable = mkhMonCT.Baocao_KehoachMon_Chitiet_Report(mID_kh, mHoc_ky, mNam_hoc, mID_lops, Tu_tuan, Den_tuan, mID_he, mKhoa_hoc)

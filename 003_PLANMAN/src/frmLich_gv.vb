@@ -283,7 +283,7 @@ Public Class frmLich_gv
         Dim dt As DataTable = _us4.Lich_giaovien_print(cboGiaovien.SelectedIndex)
         Dim reportname As String = "TKB_TUAN"
 
-        Dim v As New frmReportView_Old
+        Dim v As New frmReportView
         v.ShowDialog(reportname, dt, "Giáo viên: " & cboGiaovien.Text, _Tuan_thu, "", Nothing, "", Nothing, "", Nothing, Nothing)
     End Sub
     Private Sub cmdExit_Click(sender As Object, e As EventArgs) Handles cmdExit.Click

@@ -259,7 +259,7 @@ Public Class frmLich_lop
         Dim _report As String
 
         _report = "TKB_TUAN"
-        Dim frm As New frmReportView_Old
+        Dim frm As New frmReportView
         frm.ShowDialog(_report, _dt, "Lớp: " & cboLop.Text, _Tuan_thu, "", Nothing, "", Nothing, "", Nothing, Nothing)
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click

@@ -316,7 +316,7 @@ Public Class frmLich_phong
         dt = _us4.Lich_phong_print(cboPhong.SelectedIndex)
 
         Dim report_name As String = "TKB_TUAN"
-        Dim frm As New frmReportView_Old
+        Dim frm As New frmReportView
         frm.ShowDialog(report_name, dt, "Phòng: " & cboPhong.Text, _Tuan_thu, "", Nothing, "", Nothing, "", Nothing, Nothing)
     End Sub
 

@@ -1,14 +1,15 @@
 ''' <summary>
-''' Shows a named report of a DataTable in the preview window. The titles are the strings given, or
+''' Shows a named report of a DataTable or DataView in the preview window. The titles are the strings given, or
 ''' else the table's Tieu_de1, Tieu_de2 and Tieu_de3 columns; the other columns are the report's columns.
 ''' </summary>
 Public Class frmReportView
-    Public Overloads Function ShowDialog(ByVal reportName As String, ByVal dt As DataTable,
+    Public Overloads Function ShowDialog(ByVal reportName As String, ByVal data As Object,
                                          Optional ByVal title1 As String = "", Optional ByVal title2 As String = "",
                                          Optional ByVal title3 As String = "", Optional ByVal param1 As Object = Nothing,
                                          Optional ByVal title4 As String = "", Optional ByVal param2 As Object = Nothing,
                                          Optional ByVal title5 As String = "", Optional ByVal param3 As Object = Nothing,
                                          Optional ByVal param4 As Object = Nothing) As DialogResult
+        Dim dt As DataTable = If(TypeOf data Is DataView, CType(data, DataView).ToTable(), CType(data, DataTable))
         Dim report As rptExcel = CreateReport(reportName, dt, {title1, title2, title3, title4, title5})
         Return report.ShowPreviewDialog()
     End Function

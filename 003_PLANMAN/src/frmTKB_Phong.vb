@@ -251,7 +251,7 @@ Partial Public Class frmTKB_Phong
         dt2.Rows(0)("Den_ngay") = den_ngay
         dt2.Rows(0)("Ten_doi_tuong") = cboPhong.Text
         Dim rpName As String = "TKB_tuan_phong_hoc"
-        Dim dlg As New frmReportView_Old
+        Dim dlg As New frmReportView
         dlg.ShowDialog(rpName, dt2, "", "", "", Nothing, "", Nothing, "", Nothing, Nothing)
     End Sub
 

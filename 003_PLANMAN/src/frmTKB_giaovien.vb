@@ -320,7 +320,7 @@ Public Class frmTKB_giaovien
         p_dt.Rows(0)("Den_ngay") = den_ngay
         p_dt.Rows(0)("Ten_doi_tuong") = cboGiao_vien.Text
         Dim rpt As String = "TKB_tuan_giao_vien"
-        Dim frm As New frmReportView_Old
+        Dim frm As New frmReportView
         frm.ShowDialog(rpt, p_dt, "", "", "", Nothing, "", Nothing, "", Nothing, Nothing)
     End Sub
 

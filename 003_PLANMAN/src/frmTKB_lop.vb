@@ -294,7 +294,7 @@ Public Class frmTKB_lop
         '5 đưa vào report        
         Dim reportname = "TKB_tuan_lop"
         '6
-        Dim frm As New frmReportView_Old
+        Dim frm As New frmReportView
         frm.ShowDialog(reportname, Bang_du_liệu, "", "", "", Nothing, "", Nothing, "", Nothing, Nothing)
     End Sub
 

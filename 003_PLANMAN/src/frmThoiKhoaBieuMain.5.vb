@@ -282,7 +282,7 @@ Partial Public Class frmThoiKhoaBieuMain
             dtMain.Columns.Add("Thu7")
             ' An empty result shows a message instead of opening an empty report.
             If dtMain.Rows.Count > 0 Then
-                Dim fr As New frmReportView_Old
+                Dim fr As New frmReportView
                 ' This is built before the day loop below, because that loop moves tungay forward.
                 Dim tungay_denngay As String = "Từ ngày " & tungay & " đến ngày " & denngay
                 Dim thu2, thu3, thu4, thu5, thu6, thu7 As String
@@ -321,7 +321,7 @@ Partial Public Class frmThoiKhoaBieuMain
 
     Private Sub cmdPrint_LichThi_Click(sender As Object, e As EventArgs) Handles cmdPrint_LichThi.Click
         Try
-            Dim frm = New frmReportView_Old
+            Dim frm = New frmReportView
             Dim dt As DataTable = Me.us4.getLichThi_HKNam(CInt(Hoc_ky), Nam_hoc)
             Dim Tieu_de, Ngay As String
             Tieu_de = "LỊCH THI KẾT THÚC HỌC PHẦN"
@@ -338,7 +338,7 @@ Partial Public Class frmThoiKhoaBieuMain
 
     Private Sub cmdPrint_LichThi_BM_Click(sender As Object, e As EventArgs) Handles cmdPrint_LichThi_BM.Click
         Try
-            Dim frm = New frmReportView_Old
+            Dim frm = New frmReportView
             Dim dt As DataTable = Me.us4.getLichThi_BM_HKNam(CInt(Hoc_ky), Nam_hoc)
             Dim Tieu_de, Ngay As String
             Tieu_de = "LỊCH THI KẾT THÚC HỌC PHẦN"

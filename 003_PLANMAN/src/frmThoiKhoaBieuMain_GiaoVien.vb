@@ -1154,7 +1154,7 @@ Public Class frmThoiKhoaBieuMain_GiaoVien
             dt.Columns.Add("Thu6")
             dt.Columns.Add("Thu7")
             If dt.Rows.Count > 0 Then
-                Dim frm As New frmReportView_Old
+                Dim frm As New frmReportView
                 Dim Header As String = "Từ ngày " & tu_ngay & " đến ngày " & den_ngay
                 Dim Thu2 As String = ""
                 Dim Thu3 As String = ""
@@ -1195,7 +1195,7 @@ Public Class frmThoiKhoaBieuMain_GiaoVien
 
     Private Sub cmdPrint_LichThi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint_LichThi.Click
         Try
-            Dim frm As New frmReportView_Old
+            Dim frm As New frmReportView
             Dim dt As DataTable = us4.getLichThi_HKNam(Hoc_ky, Nam_hoc)
             Dim ReportName As String = "LỊCH THI KẾT THÚC HỌC PHẦN"
             Dim Header As String = "Học kỳ " & Hoc_ky.ToString & " - Năm học " & Nam_hoc
@@ -1211,7 +1211,7 @@ Public Class frmThoiKhoaBieuMain_GiaoVien
     End Sub
     Private Sub cmdPrint_LichThi_BM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint_LichThi_BM.Click
         Try
-            Dim frm As New frmReportView_Old
+            Dim frm As New frmReportView
 
             Dim dt As DataTable = us4.getLichThi_BM_HKNam(Hoc_ky, Nam_hoc)
             Dim ReportName As String = "LỊCH THI KẾT THÚC HỌC PHẦN"

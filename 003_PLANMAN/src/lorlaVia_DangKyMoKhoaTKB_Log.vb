@@ -6,7 +6,7 @@ Public Class lorlaVia_DangKyMoKhoaTKB_Log
 
     Public Sub New(ByVal ID As Object)
         Text = "Nhật ký đăng ký mở khóa thời khóa biểu"
-        Size = New Size(700, 420)
+        Size = New System.Drawing.Size(700, 420)
         Dim dt As New DataTable()
         dt.Columns.Add("Thông tin") : dt.Columns.Add("Giá trị")
         Try

@@ -7,7 +7,7 @@ Public Class lorlaVia_DanhSachLopHocPhan_TinChi_Log
 
     Public Sub New(ByVal ID_sv As String, ByVal Ky_dang_ky As Object)
         Text = "Lịch sử đăng ký lớp học phần"
-        Size = New Size(1000, 600)
+        Size = New System.Drawing.Size(1000, 600)
         StartPosition = FormStartPosition.CenterParent
         Dim split As New SplitContainer With {.Dock = DockStyle.Fill, .Orientation = Orientation.Horizontal}
         Controls.Add(split)

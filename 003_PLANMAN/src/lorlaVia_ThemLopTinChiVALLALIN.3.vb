@@ -138,7 +138,7 @@ WHERE 1=0 ", False, CacheConnect.CacheExpiryTime.FiveMinutes)
         grcDaoTao.DataSource = tblLop
 
         mLoad = True
-        SetColInGridView()
+        SetColInGridView(grvDanhSachLopSuKien, mTableFileName, mliColNotEdit)
 
     End Sub
 

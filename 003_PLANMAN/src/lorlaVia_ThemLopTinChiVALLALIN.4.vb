@@ -202,7 +202,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
             luTuTuan.DataSource = mdtTuan.DefaultView.ToTable
             luDenTuan.DataSource = mdtTuan.DefaultView.ToTable
 
-            FormatGridView()
+            SetColInGridView(grvDanhSachLopSuKien, mTableFileName, mliColNotEdit)
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -352,7 +352,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
 
             SetIndexTT(dt)
             grcDanhSachLopSuKien.DataSource = dt
-            FormatGridView()
+            SetColInGridView(grvDanhSachLopSuKien, mTableFileName, mliColNotEdit)
         Catch ex As Exception
 
         End Try

@@ -375,7 +375,7 @@ ORDER BY b.Tuan_thu", _Hoc_ky, Replace(_Nam_hoc, "'", "''")), False, 300)
 			grvDanhSachLopSuKien.BestFitColumns()
 			luTuTuan.DataSource = mdtTuan.DefaultView.ToTable
 			luDenTuan.DataSource = mdtTuan.DefaultView.ToTable
-			FormatGridView()
+			SetColInGridView(grvDanhSachLopSuKien, mTableFileName, mliColNotEdit)
 		Catch ex As Exception
 			Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
 		Finally

@@ -1,4 +1,5 @@
 Imports DallaRix
+Imports ESSConnect
 
 Public Class lorlaVia_ThietLapBienLaiDanhSach
     Private Sub lorlaVia_ThietLapBienLaiDanhSach_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load

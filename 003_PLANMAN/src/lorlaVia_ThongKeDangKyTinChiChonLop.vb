@@ -36,7 +36,7 @@ Public Class lorlaVia_ThongKeDangKyTinChiChonLop
         Dim Brush As Brush
         ' An angle of 90 degrees runs the gradient from top to bottom, from gBgColor1 to
         ' gBgColor2.
-        Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0)
+        Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(Brush, 0, 0, Me.Width, Me.Height)
     End Sub
 

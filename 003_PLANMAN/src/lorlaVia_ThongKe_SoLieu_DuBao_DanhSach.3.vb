@@ -3,9 +3,6 @@ Imports ESSConnect
 Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
     Inherits System.Windows.Forms.Form
 
-    Dim mID_mon As Integer, mSo_tin_chi As Integer, mLy_thuyet As Integer, mThuc_hanh As Integer, mHe_so As Integer,
-    mSo_sv_min As Integer, mSo_sv_max As Integer
-
     Private Sub mnuThongKeNganh2_Click(sender As Object, e As EventArgs)
         Try
             If CheckValidate() Then

@@ -13,7 +13,7 @@ Public Class lorlaVia_TimKiemSinhVien
 
     Public Sub New()
         Text = "Tìm kiếm sinh viên"
-        Size = New Size(720, 480)
+        Size = New System.Drawing.Size(720, 480)
         StartPosition = FormStartPosition.CenterParent
         Tag = False
         Dim pnl As New Panel With {.Dock = DockStyle.Top, .Height = 28}

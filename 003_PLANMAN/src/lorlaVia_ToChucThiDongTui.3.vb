@@ -3,6 +3,7 @@ Imports DevExpress.XtraGrid.Views.Base
 Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraPrinting
 Imports DevExpress.Utils
+Imports ESSConnect
 
 Partial Public Class lorlaVia_ToChucThiDongTui
     Inherits System.Windows.Forms.Form

@@ -355,11 +355,11 @@ WHERE a.ID_thi = " & ID_thi & "ORDER BY Tui_so, b.So_bao_danh")
                     dtChiTiet = New DataTable
                     ' Header values are set as column defaults, so every row added to dtChiTiet
                     ' carries them without being assigned.
-                    dtChiTiet.Columns.Add("Hoc_ky").DefaultValue = dt(0)("Hoc_ky")
-                    dtChiTiet.Columns.Add("Nam_hoc").DefaultValue = dt(0)("Nam_hoc")
-                    dtChiTiet.Columns.Add("Ky_hieu").DefaultValue = dt(0)("Ky_hieu")
-                    dtChiTiet.Columns.Add("Ten_mon").DefaultValue = dt(0)("Ten_mon")
-                    dtChiTiet.Columns.Add("Ky_hieu_ca_thi").DefaultValue = dt(0)("Ky_hieu_ca_thi").ToString
+                    dtChiTiet.Columns.Add("Hoc_ky").DefaultValue = dt.DefaultView(0)("Hoc_ky")
+                    dtChiTiet.Columns.Add("Nam_hoc").DefaultValue = dt.DefaultView(0)("Nam_hoc")
+                    dtChiTiet.Columns.Add("Ky_hieu").DefaultValue = dt.DefaultView(0)("Ky_hieu")
+                    dtChiTiet.Columns.Add("Ten_mon").DefaultValue = dt.DefaultView(0)("Ten_mon")
+                    dtChiTiet.Columns.Add("Ky_hieu_ca_thi").DefaultValue = dt.DefaultView(0)("Ky_hieu_ca_thi").ToString
                     dtChiTiet.Columns.Add("Tui_so").DefaultValue = dtty.Rows(j)("Tui_so").ToString
                     dtChiTiet.Columns.Add("STT1")
                     dtChiTiet.Columns.Add("Ma_sv1")

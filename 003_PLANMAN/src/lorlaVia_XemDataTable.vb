@@ -7,7 +7,7 @@ Public Class lorlaVia_XemDataTable
 
     Public Sub New(ByVal dt As DataTable)
         Text = "Danh sách"
-        Size = New Size(900, 500)
+        Size = New System.Drawing.Size(900, 500)
         grdDanhSach.DataSource = dt
         Controls.Add(grdDanhSach)
     End Sub

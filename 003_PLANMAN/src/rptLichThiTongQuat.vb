@@ -35,7 +35,7 @@ Public Class rptLichThiTongQuat
         ' 921, so four weeks give (921 − 50) / 4 = 217.75 each.
         Dim width As Decimal = (XrTableCellGhiChu.WidthF - 50) / dtKeHoachTuan.Rows.Count
 
-        For tuan_thu = 0 To dtKeHoachTuan.Rows.Count - 1
+        For tuan_thu As Integer = 0 To dtKeHoachTuan.Rows.Count - 1
             'Draw header
             Dim cell As XRTableCell = Me.XrTableHeader.InsertColumnToLeft(XrTableCellGhiChu)(0)
             cell.WidthF = width

@@ -99,7 +99,7 @@ Partial Class rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy
         Me.XrSubreport2 = New DevExpress.XtraReports.UI.XRSubreport()
         Me.RptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_Right1 = New rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_Right()
         Me.XrSubreport1 = New DevExpress.XtraReports.UI.XRSubreport()
-        Me.RptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_LEFT1 = New rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_LEFT()
+        Me.RptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_LEFT1 = New rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_Right()
         CType(Me.XrTable2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.XrTable1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_Right1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -957,7 +957,7 @@ Partial Class rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy
     Friend WithEvents XrSubreport1 As DevExpress.XtraReports.UI.XRSubreport
     Friend WithEvents XrSubreport2 As DevExpress.XtraReports.UI.XRSubreport
     Private WithEvents RptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_Right1 As rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_Right
-    Private WithEvents RptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_LEFT1 As rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_LEFT
+    Private WithEvents RptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_LEFT1 As rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_Right
     Friend WithEvents GroupFooter1 As DevExpress.XtraReports.UI.GroupFooterBand
     Friend WithEvents Tieu_de_chuc_danh2 As DevExpress.XtraReports.UI.XRLabel
     Friend WithEvents Tieu_de_noi_ky As DevExpress.XtraReports.UI.XRLabel

@@ -45,7 +45,7 @@ Public Class rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy
 
 
     Private Sub XrSubreport1_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles XrSubreport1.BeforePrint
-        Dim rpt As rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_LEFT = CType(XrSubreport1.ReportSource, rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_LEFT)
+        Dim rpt As rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_Right = CType(XrSubreport1.ReportSource, rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_Right)
         ' If dtSub1 is Nothing, this line throws when the footer prints, not when the report is
         ' built. The same holds for dtSub2 below.
         rpt.DataSource = mdtSub1.DefaultView

@@ -280,7 +280,8 @@ Namespace DevExpress.XtraReports.UI
         Public Sub New(report As XtraReport)
             Me.Report = report
         End Sub
-        Public Sub New(report As XtraReport, printingSystem As PrintingSystem)
+        ''' <summary>The flag is accepted as callers pass it; the tool always shows the report's own document.</summary>
+        Public Sub New(report As XtraReport, flag As Boolean)
             Me.Report = report
         End Sub
         Public ReadOnly Property PrintingSystem As PrintingSystem

@@ -122,10 +122,15 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraScrollableControl
         Inherits ScrollableControl
+        Implements ISupportInitialize
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel(Me)
         Public Sub New()
             AutoScroll = True
+        End Sub
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
     End Class
 

@@ -1,0 +1,8 @@
+''' <summary>This school's marking sheet of one bag, by anonymised code, built in code: the rows of the table under the given title.</summary>
+Public Class rptBRILERIX_PhieuChamThiTheoSoPhach
+    Inherits rptDanhSachBang
+
+    Public Sub New(dt As DataTable, Tieu_de As String)
+        ShowTable(dt, Tieu_de)
+    End Sub
+End Class
