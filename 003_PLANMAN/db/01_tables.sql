@@ -265,7 +265,8 @@ GO
 CREATE TABLE dbo.[dmLoaiDoiTuongGiangDay] (
     [ID_loai_doi_tuong] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [isActive] BIT DEFAULT 0,
-    [Ten_loai] NVARCHAR(500)
+    [Ten_loai] NVARCHAR(500),
+    [Ky_hieu] NVARCHAR(50)
 )
 GO
 
@@ -313,7 +314,8 @@ GO
 CREATE TABLE dbo.[dmLoaiTiet] (
     [ID_loai_tiet] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [isActive] BIT DEFAULT 0,
-    [Ten_loai] NVARCHAR(500)
+    [Ten_loai] NVARCHAR(500),
+    [Ky_hieu] NVARCHAR(50)
 )
 GO
 

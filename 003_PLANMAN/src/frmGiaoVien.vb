@@ -80,7 +80,7 @@ Public Class frmGiaoVien
         txtHo_ten.Text = gv.Ho_ten
         txtDien_thoai.Text = gv.Dien_thoai
         txtEmail.Text = gv.Email
-        dtpNgay_sinh.Checked = gv.Ngay_sinh > Date.MinValue
+        dtpNgay_sinh.Checked = IsDate(gv.Ngay_sinh) AndAlso CDate(gv.Ngay_sinh) > Date.MinValue
         If dtpNgay_sinh.Checked Then dtpNgay_sinh.Value = gv.Ngay_sinh
         Chon(cmbGioi_tinh, gv.ID_gioi_tinh) : Chon(cmbKhoa, gv.ID_khoa) : Chon(cmbHoc_ham, gv.ID_hoc_ham)
         Chon(cmbHoc_vi, gv.ID_hoc_vi) : Chon(cmbChuc_danh, gv.ID_chuc_danh) : Chon(cmbChuc_vu, gv.ID_chuc_vu) : Chon(cmbBoMon, gv.ID_bo_mon)

@@ -4,5 +4,6 @@ Public Class frmXemThoiKhoaBieuTinChi
 
     Public Sub New(ByVal dt As DataTable)
         MyBase.New(dt, "THỜI KHÓA BIỂU")
+        Text = "Xem thời khóa biểu"
     End Sub
 End Class

@@ -14,7 +14,7 @@ Public Class lorlaVia_KiemTraRangBuocMon
     ''' Gates the combo handler; True only once both combos are filled.
     ''' </summary>
     Private mLoadHocKyNamHoc As Boolean
-    Private mID_sv As String
+    Private mID_sv As String = ""
     Private objSV As ThongTinSinhVien
     Private mID_mon As Integer
     Private mKy_dang_ky As Integer

@@ -26,10 +26,10 @@ Public Class lorlaVia_ThamSoGiaoVienBans
         pnl.Controls.AddRange(New Control() {btnXoa, btnSua, btnThem})
         Me.Controls.Add(grdDanhSach)
         Me.Controls.Add(pnl)
-        AddHandler Me.Load, Sub() Load()
+        AddHandler MyBase.Load, Sub() NapDanhSach()
     End Sub
 
-    Private Shadows Sub Load()
+    Private Sub NapDanhSach()
         Try
             Dim dt As DataTable = Connect.SelectTable("SELECT ID, TT, CASE isGiai_doan WHEN 1 THEN N'Giai đoạn' ELSE N'Cố định' END AS Loai_rb, " &
                 "CASE isGiai_doan WHEN 1 THEN Tu_ngay ELSE NULL END AS Tu_ngay_hien_thi, CASE isGiai_doan WHEN 1 THEN Den_ngay ELSE NULL END AS Den_ngay_hien_thi, " &
@@ -67,7 +67,7 @@ Public Class lorlaVia_ThamSoGiaoVienBans
                                   New SqlParameter("@Den_ngay", objRe.Den_ngay), New SqlParameter("@Json", JsonConvert.SerializeObject(objRe.liPham_vi)),
                                   New SqlParameter("@Ghi_chu", objRe.Ghi_chu))
                 Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-                Load()
+                NapDanhSach()
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information)
@@ -79,7 +79,7 @@ Public Class lorlaVia_ThamSoGiaoVienBans
         Dim dr As DataRow = CType(grdDanhSach.CurrentRow.DataBoundItem, DataRowView).Row
         If MessageBox.Show("Xác nhận xoá ràng buộc này khỏi hệ thống??", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Connect.Execute("DELETE ML_ThamSoGiaoVienBans WHERE ID = @ID", New SqlParameter("@ID", dr("ID")))
-            Load()
+            NapDanhSach()
         End If
     End Sub
 End Class

@@ -1,3 +1,4 @@
+Imports TorvoLor
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy
     Inherits DevExpress.XtraReports.UI.XtraReport

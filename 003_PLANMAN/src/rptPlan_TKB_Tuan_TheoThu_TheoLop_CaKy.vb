@@ -1,3 +1,4 @@
+Imports TorvoLor
 Public Class rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy
     Dim count As Integer = 0
     Dim mdtSub1, mdtSub2 As DataTable

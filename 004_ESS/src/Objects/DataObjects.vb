@@ -354,7 +354,8 @@ Namespace ESS.Objects
         Public Property ID_cb As String = ""
         Public Property Email As String = ""
         Public Property Dien_thoai As String = ""
-        Public Property Ngay_sinh As Date
+        ''' <summary>The birth date: a Date, or "" / DBNull when unknown (as the lecturer grid gives it).</summary>
+        Public Property Ngay_sinh As Object = ""
         Public Property Ho_ten As String = ""
         Public Property Active As Boolean
         Public Property ID_bo_mon As Integer

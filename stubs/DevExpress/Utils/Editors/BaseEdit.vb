@@ -215,7 +215,9 @@ Namespace DevExpress.XtraEditors
         ''' <summary>Sets the value: EditValueChanging (which may cancel or change it), then EditValueChanged. False when cancelled.</summary>
         Protected Function ChangeEditValue(value As Object) As Boolean
             value = mProps.ConvertEditValue(value)
-            If SameValue(mEditValue, value) Then
+            If SameValue(mEditValue, value) OrElse mProps.IsLoading Then
+                ' a value set while the designer initializes the editor is taken without events
+                mEditValue = value
                 UpdateDisplay()
                 Return True
             End If
@@ -249,6 +251,7 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>Text shown for the current value.</summary>
         Public Overridable Function GetDisplayText() As String
+            If mProps Is Nothing Then Return "" ' Control's constructor reads Text before ours has run
             Return mProps.GetDisplayText(mEditValue)
         End Function
 

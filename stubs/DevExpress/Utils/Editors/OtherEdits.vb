@@ -74,7 +74,7 @@ Namespace DevExpress.XtraEditors
         ''' <summary>The caption (Properties.Caption).</summary>
         Public Overrides Property Text As String
             Get
-                Return Properties.Caption
+                Return If(MyBase.Properties Is Nothing, "", Properties.Caption)
             End Get
             Set(value As String)
                 Properties.Caption = value

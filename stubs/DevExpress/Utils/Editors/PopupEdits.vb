@@ -496,10 +496,6 @@ Namespace DevExpress.XtraEditors
             ChangeEditValue(Properties.JoinValues(Properties.Items.GetCheckedValues()))
         End Sub
 
-        Public Overrides Function GetDisplayText() As String
-            Return Properties.GetDisplayText(EditValue)
-        End Function
-
         Protected Overrides Function CreatePopupContent() As Control
             Properties.CheckByValue(EditValue)
             mList = New CheckedListBox With {.CheckOnClick = True, .IntegralHeight = False, .BorderStyle = BorderStyle.FixedSingle}

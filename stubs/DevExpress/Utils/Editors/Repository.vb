@@ -89,7 +89,8 @@ Namespace DevExpress.XtraEditors.Repository
         Public Sub EndUpdate()
             EndInit()
         End Sub
-        Protected ReadOnly Property IsLoading As Boolean
+        ''' <summary>True between BeginInit and EndInit (the designer's InitializeComponent): editors raise no value events then.</summary>
+        Public ReadOnly Property IsLoading As Boolean
             Get
                 Return mInit > 0
             End Get
