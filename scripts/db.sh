@@ -15,8 +15,9 @@ port=${port:-55432}; db=${db:-planman}; user=${user:-planman}
 reset=0; [ "${1:-}" = "--reset" ] && reset=1
 
 # one db.sh at a time (several programs may start it together)
+# (the server must not inherit fd 9, see the pg_ctl line; a stuck lock is given up after 5 minutes)
 exec 9>"/tmp/planman-db-$port.lock"
-flock 9
+flock -w 300 9 || echo "db.sh: another db.sh holds the lock for 5 minutes; going on" >&2
 
 # PostgreSQL refuses to run as root: run its programs as the postgres user then.
 as_pg() { if [ "$(id -u)" = 0 ]; then runuser -u postgres -- "$@"; else "$@"; fi; }
@@ -29,7 +30,7 @@ if [ ! -f "$data/PG_VERSION" ]; then
 fi
 if ! as_pg "$bin/pg_ctl" -D "$data" status >/dev/null 2>&1; then
   as_pg "$bin/pg_ctl" -D "$data" -l "$data/server.log" -w \
-    -o "-p $port -c listen_addresses=127.0.0.1 -c unix_socket_directories=''" start >/dev/null
+    -o "-p $port -c listen_addresses=127.0.0.1 -c unix_socket_directories=''" start >/dev/null 9>&-
 fi
 
 psql() { as_pg "$bin/psql" -h 127.0.0.1 -p "$port" -U "$user" -v ON_ERROR_STOP=1 -qtA "$@"; }

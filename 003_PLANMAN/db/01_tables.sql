@@ -28,8 +28,11 @@ CREATE TABLE dbo.[ACC_BienLaiThuChiTiet] (
 GO
 
 CREATE TABLE dbo.[ACC_DanhSachNoHocPhiDuocThi] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Hoc_ky] INT,
-    [Nam_hoc] NVARCHAR(200)
+    [Nam_hoc] NVARCHAR(200),
+    [ID_sv] NVARCHAR(50),
+    [Ly_do] NVARCHAR(500)
 )
 GO
 
@@ -234,7 +237,8 @@ GO
 
 CREATE TABLE dbo.[dmHocHam] (
     [ID_hoc_ham] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Ma_hoc_ham] NVARCHAR(200)
+    [Ma_hoc_ham] NVARCHAR(200),
+    [Ten_hoc_ham] NVARCHAR(200)
 )
 GO
 
@@ -1658,7 +1662,20 @@ CREATE TABLE dbo.[PLAN_SukiensTinChi_TC_Log] (
     [Loai_tiet] INT,
     [RecID] INT,
     [Thu] INT,
-    [Tiet] INT
+    [Tiet] INT,
+    [So_tiet] INT,
+    [Tu_tuan] INT,
+    [Den_tuan] INT,
+    [Tu_ngay] DATETIME,
+    [Den_ngay] DATETIME,
+    [Tu_nam] INT,
+    [Den_nam] INT,
+    [Ghi_chu] NVARCHAR(500),
+    [CreateDate] DATETIME,
+    [CreateUserName] NVARCHAR(50),
+    [ModifyDate] DATETIME,
+    [ModifyUserName] NVARCHAR(50),
+    [isXepTuDong] BIT DEFAULT 0
 )
 GO
 
@@ -1718,7 +1735,12 @@ CREATE TABLE dbo.[Plan_ThamSoHocHoiChiTiet] (
     [Thu] INT,
     [Tiet] INT,
     [ID_mon] INT,
-    [ID_lop_tc] INT
+    [ID_lop_tc] INT,
+    [Tu_tuan] INT,
+    [Den_tuan] INT,
+    [So_tiet] INT,
+    [Ten_mon] NVARCHAR(500),
+    [isLocked] BIT DEFAULT 0
 )
 GO
 
@@ -2032,7 +2054,8 @@ CREATE TABLE dbo.[STU_Lop] (
     [Ra_truong] BIT DEFAULT 0,
     [So_sv] INT,
     [Ten_lop] NVARCHAR(500),
-    [Lop_chuyen_nganh] BIT DEFAULT 0
+    [Lop_chuyen_nganh] BIT DEFAULT 0,
+    [Tinh_chat] INT
 )
 GO
 

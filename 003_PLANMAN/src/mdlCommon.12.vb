@@ -40,6 +40,7 @@ Partial Module mdlCommon
         Next
         Return Task.CompletedTask
     End Function
+
     ''' <summary>
     ''' Common look of the plain DataGridViews: columns come from the designer or from the screen's
     ''' own Format routine (bound by DataPropertyName), whole rows are selected, rows alternate colour.
@@ -180,17 +181,14 @@ Partial Module mdlCommon
         Return MondayOfWeek(d).AddDays(6)
     End Function
 
-    ''' <summary>Subjects each lecturer may teach (PLAN_GiaoVienMonDay): ID_cb to its ID_mon list.</summary>
-    Public gDanhSachMonPhamViGiaoVien As New Dictionary(Of String, List(Of Integer))
-
+    ''' <summary>
+    ''' Reloads the signed-in lecturer's subject scope (PLAN_GiaoVienMonDay) into gobjUser.dtPhamViMonDay,
+    ''' which the scheduling screens test; Nothing (no rows) means no restriction, as at sign-in.
+    ''' </summary>
     Public Sub NapDanhSachMonPhamViGiaoVien()
-        Dim dt As DataTable = Connect.SelectTable("SELECT ID_cb, ID_mon FROM PLAN_GiaoVienMonDay WHERE ISNULL(isDelete, 0) = 0 AND ID_cb IS NOT NULL AND ID_mon IS NOT NULL", False, CacheConnect.CacheExpiryTime.FiveMinutes)
-        gDanhSachMonPhamViGiaoVien.Clear()
-        For Each r As DataRow In dt.Rows
-            Dim ID_cb As String = r("ID_cb").ToString
-            If Not gDanhSachMonPhamViGiaoVien.ContainsKey(ID_cb) Then gDanhSachMonPhamViGiaoVien.Add(ID_cb, New List(Of Integer))
-            If Not gDanhSachMonPhamViGiaoVien(ID_cb).Contains(CInt(r("ID_mon"))) Then gDanhSachMonPhamViGiaoVien(ID_cb).Add(CInt(r("ID_mon")))
-        Next
+        Dim dt As DataTable = Connect.SelectTable("SELECT DISTINCT ID_mon FROM PLAN_GiaoVienMonDay WHERE ID_cb = @ID_cb AND ISNULL(isDelete, 0) = 0",
+                                                 {New SqlParameter("@ID_cb", gobjUser.UserID)})
+        gobjUser.dtPhamViMonDay = If(dt.Rows.Count > 0, dt, Nothing)
     End Sub
 
     ''' <summary>

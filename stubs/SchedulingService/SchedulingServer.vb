@@ -2,7 +2,7 @@
 ' frmKeHoachMonChiTietListVALLALIN call (POST api/schedule/start with {ID_lop_tcs, Ky_dang_ky}; the reply's
 ' Data is the run's ID_tham_so_hoc_hoi, whose rows in Plan_ThamSoHocHoiChiTiet frmThoiKhoaBieu_TuDong_View shows).
 ' It places each credit class of the term (or of the listed classes) plainly: one session per five periods a
-' week, in the first free half-day (Monday to Saturday, period 1 or 6) where its lecturer, room and
+' week, in the first free half-day (Monday to Saturday, period 1 or 6: Tiet 0 or 5) where its lecturer, room and
 ' administrative classes are all free; a session with no free half-day gets Thu = -1.
 Imports System.Net
 Imports System.IO
@@ -84,10 +84,13 @@ Namespace SchedulingStandIn
             Using cn As DbConnection = SqlServerStandIn.SqlServerFactory.Instance.CreateConnection()
                 cn.ConnectionString = mConnectionString
                 cn.Open()
-                Dim lop As DataTable = Query(cn, "SELECT l.ID_lop_tc, l.Ten_lop_hp, l.ID_lops, l.ID_cb, l.ID_phong, l.So_tiet_tuan, m.ID_mon FROM PLAN_LopTinChi_TC l " &
-                                                 "JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = @Ky_dang_ky AND ISNULL(l.Huy_lop, 0) = 0 ORDER BY l.ID_lop_tc",
+                Dim lop As DataTable = Query(cn, "SELECT l.ID_lop_tc, l.Ten_lop_hp, l.ID_lops, l.ID_cb, l.ID_phong, l.So_tiet_tuan, l.Tu_tuan, l.Den_tuan, m.ID_mon, mh.Ten_mon " &
+                                                 "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc LEFT JOIN dmMonHoc mh ON mh.ID_mon = m.ID_mon " &
+                                                 "WHERE m.Ky_dang_ky = @Ky_dang_ky AND ISNULL(l.Huy_lop, 0) = 0 ORDER BY l.ID_lop_tc",
                                              "@Ky_dang_ky", kyDangKy)
                 Dim run As Integer = CInt(Query(cn, "SELECT ISNULL(MAX(ID_tham_so_hoc_hoi), 0) + 1 AS ID FROM Plan_ThamSoHocHoiChiTiet").Rows(0)(0))
+                ' The run's columns that the table has (the optional ones are left out where it lacks them).
+                Dim cols As List(Of String) = Query(cn, "SELECT TOP 0 * FROM Plan_ThamSoHocHoiChiTiet").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName.ToLower()).ToList()
                 Dim busy As New HashSet(Of String)
                 For Each r As DataRow In lop.Rows
                     If ids.Count > 0 AndAlso Not ids.Contains(CInt(r("ID_lop_tc"))) Then Continue For
@@ -98,18 +101,23 @@ Namespace SchedulingStandIn
                     Dim tiet As Integer = If(IsDBNull(r("So_tiet_tuan")), 0, CInt(r("So_tiet_tuan")))
                     Dim sessions As Integer = Math.Max(1, CInt(Math.Ceiling(tiet / 5.0)))
                     For buoi As Integer = 1 To sessions
+                        ' Tiet is zero-based (0 = first morning period, 5 = first afternoon period).
                         Dim thu As Integer = -1, tietBatDau As Integer = 0
-                        For Each slot In From t In Enumerable.Range(2, 6) From p In {1, 6} Select t, p
+                        For Each slot In From t In Enumerable.Range(2, 6) From p In {0, 5} Select t, p
                             If owners.All(Function(o) Not busy.Contains(o & "|" & slot.t & "|" & slot.p)) Then
                                 thu = slot.t : tietBatDau = slot.p
                                 owners.ForEach(Sub(o) busy.Add(o & "|" & slot.t & "|" & slot.p))
                                 Exit For
                             End If
                         Next
-                        Query(cn, "INSERT INTO Plan_ThamSoHocHoiChiTiet (ID_tham_so_hoc_hoi, ID_lop_tc, ten_lop_tc, id_lops, ID_cb, ID_phong, ID_mon, Buoi_hoc, Thu, Tiet) " &
-                                  "VALUES (@run, @ID_lop_tc, @ten, @lops, @cb, @phong, @mon, @buoi, @thu, @tiet)",
-                              "@run", run, "@ID_lop_tc", r("ID_lop_tc"), "@ten", r("Ten_lop_hp"), "@lops", r("ID_lops"), "@cb", r("ID_cb"),
-                              "@phong", r("ID_phong"), "@mon", r("ID_mon"), "@buoi", buoi, "@thu", thu, "@tiet", tietBatDau)
+                        Dim v As New Dictionary(Of String, Object) From {
+                            {"ID_tham_so_hoc_hoi", run}, {"ID_lop_tc", r("ID_lop_tc")}, {"ten_lop_tc", r("Ten_lop_hp")}, {"id_lops", r("ID_lops")},
+                            {"ID_cb", r("ID_cb")}, {"ID_phong", r("ID_phong")}, {"ID_mon", r("ID_mon")}, {"Ten_mon", r("Ten_mon")}, {"Buoi_hoc", buoi},
+                            {"Thu", thu}, {"Tiet", tietBatDau}, {"So_tiet", If(tiet > 0, Math.Min(5, tiet - 5 * (buoi - 1)), 5)},
+                            {"Tu_tuan", r("Tu_tuan")}, {"Den_tuan", r("Den_tuan")}, {"isLocked", False}}
+                        Dim names = v.Keys.Where(Function(k) cols.Contains(k.ToLower())).ToList()
+                        Query(cn, "INSERT INTO Plan_ThamSoHocHoiChiTiet (" & String.Join(", ", names) & ") VALUES (" & String.Join(", ", names.Select(Function(k) "@" & k)) & ")",
+                              names.SelectMany(Function(k) New Object() {"@" & k, v(k)}).ToArray())
                     Next
                 Next
                 Return run

@@ -247,6 +247,11 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
+        ''' <summary>Groups the view by this column, after the columns that already group it.</summary>
+        Public Sub Group()
+            If View IsNot Nothing AndAlso GroupIndex < 0 Then GroupIndex = View.GroupCount
+        End Sub
+
         ''' Position among the grouped columns; -1 when the column doesn't group.
         Public Property GroupIndex As Integer
             Get

@@ -463,6 +463,12 @@ Namespace DevExpress.XtraGrid
             Next
         End Sub
 
+        Public Overloads Function Add() As GridColumnSummaryItem
+            Dim g As New GridColumnSummaryItem()
+            Add(g)
+            Return g
+        End Function
+
         Public Overloads Function Add(summaryType As DevExpress.Data.SummaryItemType, fieldName As String, displayFormat As String) As GridColumnSummaryItem
             Dim g As New GridColumnSummaryItem(summaryType, fieldName, displayFormat)
             Add(g)
