@@ -7,7 +7,10 @@ if [ -f scripts/db.sh ]; then bash scripts/db.sh; fi
 export MONO_IOMAP=all
 mono stubs/SSO/bin/Debug/SsoStandIn.exe http://127.0.0.1:55480/ >/dev/null &
 sso=$!
-trap 'kill $sso 2>/dev/null' EXIT
+conn=$(grep -o 'connectionString="[^"]*"' 003_PLANMAN/src/App.config | head -1 | cut -d'"' -f2)
+mono stubs/SchedulingService/bin/Debug/SchedulingStandIn.exe http://127.0.0.1:55490/ "$conn" >/dev/null &
+sched=$!
+trap 'kill $sso $sched 2>/dev/null' EXIT
 if [ -n "${DISPLAY:-}" ]; then
   mono 003_PLANMAN/src/bin/Debug/PLANMAN.exe "$@"
 else

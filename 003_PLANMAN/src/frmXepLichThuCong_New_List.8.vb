@@ -70,7 +70,7 @@ Partial Public Class frmXepLichThuCong_New_List
             Dim idLopTC = suKien.ID_lop_tc
             ' Counts sessions in the business layer's list, not mListSuKien. A class must keep at
             ' least one session, so the last one cannot be deleted.
-            Dim sk = mbllThoiKhoaBieu.bllSuKienTinChi.GetListSuKien().Count(Function(x) x.ID_lop_tc = idLopTC)
+            Dim sk = mbllThoiKhoaBieu.bllSuKienTinChi.GetListSuKien().Where(Function(x) x.ID_lop_tc = idLopTC).Count
             If sk > 1 Then
                 mbllThoiKhoaBieu.bllSuKienTinChi.Delete(suKien)
                 mbllThoiKhoaBieu.listSuKien.Remove(suKien)

@@ -73,7 +73,8 @@ Partial Module mdlCommon
                         Optional ByVal ValueMemberField As String = "", _
                         Optional ByVal DisplayMemberField As String = "")
         Try
-            ' Without member names, the first column is the value and the second the text.
+            ' A SQL text is read first; without member names, the first column is the value and the second the text.
+            If TypeOf dt Is String Then dt = ESSConnect.Connect.SelectTable(CStr(dt))
             Dim tbl As DataTable = If(TypeOf dt Is DataView, CType(dt, DataView).Table, TryCast(dt, DataTable))
             If ValueMemberField = "" Then ValueMemberField = tbl.Columns(0).ColumnName
             If DisplayMemberField = "" Then DisplayMemberField = tbl.Columns(Math.Min(1, tbl.Columns.Count - 1)).ColumnName
