@@ -161,8 +161,8 @@ DO $$ DECLARE op text; ty text; fn text; BEGIN
   FOREACH ty IN ARRAY ARRAY['integer', 'bigint', 'numeric', 'timestamp', 'date', 'time'] LOOP
     FOREACH op IN ARRAY ARRAY['=', '<>', '<', '>', '<=', '>='] LOOP
       fn := 'tsql_cmp_' || (CASE op WHEN '=' THEN 'eq' WHEN '<>' THEN 'ne' WHEN '<' THEN 'lt' WHEN '>' THEN 'gt' WHEN '<=' THEN 'le' ELSE 'ge' END) || '_' || ty;
-      EXECUTE format('CREATE OR REPLACE FUNCTION %s_tn(text, %s) RETURNS boolean LANGUAGE sql IMMUTABLE AS $f$ SELECT $1::%s %s $2 $f$', fn, ty, ty, op);
-      EXECUTE format('CREATE OR REPLACE FUNCTION %s_nt(%s, text) RETURNS boolean LANGUAGE sql IMMUTABLE AS $f$ SELECT $1 %s $2::%s $f$', fn, ty, op, ty);
+      EXECUTE format('CREATE OR REPLACE FUNCTION %s_tn(text, %s) RETURNS boolean LANGUAGE sql IMMUTABLE AS $f$ SELECT nullif(btrim($1), '''')::%s %s $2 OR (btrim($1) = '''' AND %s) $f$', fn, ty, ty, op, CASE WHEN ty IN ('integer', 'bigint', 'numeric') THEN '0 ' || op || ' $2' ELSE 'false' END);
+      EXECUTE format('CREATE OR REPLACE FUNCTION %s_nt(%s, text) RETURNS boolean LANGUAGE sql IMMUTABLE AS $f$ SELECT $1 %s nullif(btrim($2), '''')::%s OR (btrim($2) = '''' AND %s) $f$', fn, ty, op, ty, CASE WHEN ty IN ('integer', 'bigint', 'numeric') THEN '$1 ' || op || ' 0' ELSE 'false' END);
       IF NOT EXISTS (SELECT 1 FROM pg_operator WHERE oprname = op AND oprleft = 'text'::regtype AND oprright = ty::regtype) THEN
         EXECUTE format('CREATE OPERATOR %s (LEFTARG = text, RIGHTARG = %s, FUNCTION = %s_tn)', op, ty, fn);
         EXECUTE format('CREATE OPERATOR %s (LEFTARG = %s, RIGHTARG = text, FUNCTION = %s_nt)', op, ty, fn);
@@ -202,4 +202,4 @@ CREATE OR REPLACE VIEW tsql_sys_tables AS
   SELECT coalesce(n.name, c.relname)::text COLLATE ci AS name, c.oid::int AS object_id, 'U'::text AS type
   FROM pg_class c JOIN pg_namespace s ON s.oid = c.relnamespace LEFT JOIN sqlserver_names n ON n.lname = c.relname
   WHERE s.nspname = 'public' AND c.relkind = 'r' AND c.relname NOT LIKE 'sqlserver\_%';
-CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 9 $f$;
+CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 10 $f$;

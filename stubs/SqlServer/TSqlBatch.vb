@@ -13,7 +13,7 @@ Namespace SqlServerStandIn
     ''' <summary>Creates the helper functions once per database and process; keeps the column-name spellings.</summary>
     Public Module PgSetup
         Private ReadOnly _done As New HashSet(Of String)
-        Private Const HelpersVersion = 9
+        Private Const HelpersVersion = 10
         ''' <summary>lower-case name -> spelling of the schema (CREATE TABLE texts).</summary>
         Public ReadOnly Names As New Dictionary(Of String, String)
 

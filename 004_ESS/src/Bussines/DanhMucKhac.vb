@@ -78,11 +78,11 @@ Namespace ESS.Bussines
 
         ' Theory rooms (room kind not practical); ID_khoa is not a room attribute, rooms are shared: 0 and any faculty give the same list.
         Public Function DanhSachPhanPhongHocLyThuyet(ID_khoa As Integer) As DataTable
-            Return Q(Sel & "WHERE ISNULL(lp.Thuc_hanh,0) = 0 ORDER BY n.Ten_nha, p.So_phong")
+            Return Q(Sel.Replace(" FROM dmPhongHoc", ", p.So_phong AS Ten_phong, N'' AS Phan_vao_lop FROM dmPhongHoc") & "WHERE ISNULL(lp.Thuc_hanh,0) = 0 ORDER BY n.Ten_nha, p.So_phong")
         End Function
 
         Public Function DanhSachPhanPhongHocThucHanh() As DataTable
-            Return Q(Sel & "WHERE ISNULL(lp.Thuc_hanh,0) = 1 ORDER BY n.Ten_nha, p.So_phong")
+            Return Q(Sel.Replace(" FROM dmPhongHoc", ", p.So_phong AS Ten_phong, N'' AS Phan_vao_lop FROM dmPhongHoc") & "WHERE ISNULL(lp.Thuc_hanh,0) = 1 ORDER BY n.Ten_nha, p.So_phong")
         End Function
 
         Public Function DanhSachPhongHoc() As DataTable

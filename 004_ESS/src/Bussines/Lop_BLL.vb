@@ -134,7 +134,7 @@ Namespace ESS.Bussines
 
         ' Classes with their home room (for the theory-room assignment screen); ID_khoa 0 = all faculties.
         Public Function DanhSachLopPhongHoc(ID_khoa As Integer) As DataTable
-            Return Q("SELECT l.ID_lop, l.Ten_lop, l.Khoa_hoc, l.ID_he, h.Ten_he, l.ID_khoa, k.Ten_khoa, l.So_sv, l.ID_phong, p.So_phong, p.Suc_chua FROM STU_Lop l " &
+            Return Q("SELECT l.ID_lop, l.Ten_lop, l.Khoa_hoc, l.ID_he, h.Ten_he, l.ID_khoa, k.Ten_khoa, l.So_sv, l.Ca_hoc, l.ID_phong, p.So_phong, p.So_phong AS Ten_phong, p.Suc_chua FROM STU_Lop l " &
                      "LEFT JOIN dmHe h ON h.ID_he = l.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = l.ID_khoa LEFT JOIN dmPhongHoc p ON p.ID_phong = l.ID_phong " &
                      "WHERE ISNULL(l.Ra_truong,0) = 0 AND (@k = 0 OR l.ID_khoa = @k) ORDER BY l.Ten_lop", P("@k", ID_khoa))
         End Function
