@@ -2075,6 +2075,13 @@ CREATE TABLE dbo.[STU_Nganh] (
 )
 GO
 
+CREATE TABLE dbo.[STU_NgoaiNgu] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Ma_ngoai_ngu] NVARCHAR(50),
+    [Ten_ngoai_ngu] NVARCHAR(200)
+)
+GO
+
 CREATE TABLE dbo.[STU_NhatKyTheoDoiLop] (
     [DiHocCTSVNhap] BIT DEFAULT 0,
     [ID_SuKien_TC] INT
