@@ -15,7 +15,6 @@ Public Class lorlaVia_Main
         {"Kế hoạch đào tạo", "105", "Sao chép kế hoạch theo lớp", "frmKeHoachNam_SaoChepTheoLop", "D"},
         {"Kế hoạch đào tạo", "106", "Sao chép năm cũ sang năm mới", "frmSaoChepAllNamCuSangNamMoi", ""},
         {"Kế hoạch đào tạo", "107", "Kế hoạch thực tập lâm sàng", "frmLapKeHoachThucTapLamSangList", ""},
-        {"Kế hoạch đào tạo", "108", "In kế hoạch khác", "frmInKeHoachKhac", ""},
         {"Kế hoạch đào tạo", "109", "Hệ số giảng dạy", "frmHeSo_GiangDay", ""},
         {"Kế hoạch đào tạo", "110", "Gộp, tách môn chọn", "lorlaVia_GopTachMonChon", ""},
         {"Thời khoá biểu", "201", "Xếp thời khoá biểu", "frmThoiKhoaBieuMain", ""},

@@ -568,7 +568,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Function IsGroupRow(rowHandle As Integer) As Boolean
             EnsureRows()
-            Return rowHandle < 0 AndAlso -rowHandle <= Groups.Count
+            Return rowHandle < 0 AndAlso rowHandle > Integer.MinValue AndAlso -rowHandle <= Groups.Count
         End Function
 
         Public Function IsValidRowHandle(rowHandle As Integer) As Boolean
