@@ -50,7 +50,6 @@ Public Class lorlaVia_Main
         {"Thời khoá biểu", "233", "Tham số đánh giá thích nghi", "lorlaVia_ThietLapThamSoDanhGiaThichNghi", ""},
         {"Lớp tín chỉ và đăng ký", "301", "Mở lớp, phân giáo viên", "frmMoLopVaPhanPhong", ""},
         {"Lớp tín chỉ và đăng ký", "302", "Lập kế hoạch lớp tín chỉ", "lorlaVia_LopHocPhanTinChi_DanhSach", ""},
-        {"Lớp tín chỉ và đăng ký", "303", "Thêm lớp tín chỉ", "lorlaVia_LopHocPhanTinChi_ThemLop", "D"},
         {"Lớp tín chỉ và đăng ký", "304", "Phạm vi học phần tín chỉ", "lorlaVia_LopHocPhanTinChi_PhamVi", "D"},
         {"Lớp tín chỉ và đăng ký", "305", "Lập kế hoạch thời khoá biểu lớp tín chỉ", "lorlaVia_KeHoachGiangDay_LopTinCHi", "D"},
         {"Lớp tín chỉ và đăng ký", "307", "Chia số lượng phòng", "lorlaVia_ChiaSoLuongPhong", ""},
