@@ -33,4 +33,29 @@ Public Class GridListTests
             Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE Ma_co_so LIKE N'GT-CS%'")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub BoMonChonGiaoVien_ReturnsTheTickedLecturers()
+        Dim ids = {"00000000-0000-0000-0000-0000000000c1", "00000000-0000-0000-0000-0000000000c2", "00000000-0000-0000-0000-0000000000c3"}
+        For i As Integer = 0 To 2
+            Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & ids(i) & "', N'GV-T" & i & "', N'Giảng viên thử " & i & "', 1)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmBoMonChonGiaoVien() With {.ID_bm = 999}, answer As New Dialogs()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                frm.cmdAdd.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Chưa chọn cán bộ nào"))
+                For h As Integer = 0 To view.RowCount - 1
+                    Dim id As String = CStr(view.GetRowCellValue(h, "ID_cb"))
+                    If id = ids(0) OrElse id = ids(2) Then view.SetRowCellValue(h, "Chon", True)
+                Next
+                frm.cmdAdd.PerformClick()
+                Assert.Equal({ids(0), ids(2)}, frm.arrID_cb.Cast(Of Object)().Select(Function(o) CStr(o)).OrderBy(Function(x) x).ToArray())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE Ma_cb LIKE N'GV-T%'")
+        End Try
+    End Sub
 End Class

@@ -32,7 +32,7 @@ Namespace ESS.Bussines
         End Function
 
         Public Function DanhSachGiangVienNgoaiBoMon(ID_bm As Integer) As DataTable
-            Return Q("SELECT " & Cols & Src & "WHERE ISNULL(gv.ID_bm,0) <> @bm" & ActiveWhere() & " ORDER BY gv.Ho_ten", P("@bm", ID_bm))
+            Return Q("SELECT CONVERT(BIT,0) AS Chon, " & Cols & Src & "WHERE ISNULL(gv.ID_bm,0) <> @bm" & ActiveWhere() & " ORDER BY gv.Ho_ten", P("@bm", ID_bm))
         End Function
 
         Public Function Execute(sql As String) As Integer
