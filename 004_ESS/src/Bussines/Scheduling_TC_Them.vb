@@ -150,7 +150,7 @@ Namespace ESS.Bussines
 
         ' Exam rooms (rooms not closed to exams) with their exam capacity.
         Public Function TCTPhong_HienThi_DanhSach() As DataTable
-            Return Q("SELECT CAST(0 AS BIT) AS Chon, p.ID_phong, p.So_phong AS Ten_phong, p.Suc_chua, p.ID_nha, n.Ten_nha FROM dmPhongHoc p LEFT JOIN dmToaNha n ON n.ID_nha = p.ID_nha ORDER BY n.Ten_nha, p.So_phong")
+            Return Q("SELECT p.ID_phong, p.So_phong AS Ten_phong, p.Suc_chua, p.ID_nha, n.Ten_nha FROM dmPhongHoc p LEFT JOIN dmToaNha n ON n.ID_nha = p.ID_nha ORDER BY n.Ten_nha, p.So_phong")
         End Function
     End Class
 End Namespace
