@@ -114,5 +114,15 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         End If
     End Sub
 
+    Private Sub Open_KeHoachKy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Open_KeHoachKy.Click
+        Dim frm As New frmChon_KyDangKy
+        frm.ShowDialog()
+        If frm.Tag Is Nothing Then Exit Sub
+        mKy_dang_ky = frm.Tag
+        cmbKy_dang_ky_SelectedIndexChanged(sender, e)
+        mHoc_ky = clsMonTC.Hoc_ky : mNam_hoc = clsMonTC.Nam_hoc : mKy_phu = clsMonTC.Ky_phu
+        lblThongTinDotTinChi.Text = "HỌC KỲ " & mHoc_ky & " NĂM HỌC " & mNam_hoc & " ĐỢT " & clsMonTC.Dot
+    End Sub
+
 #End Region
 End Class

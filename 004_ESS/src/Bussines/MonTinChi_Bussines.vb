@@ -146,10 +146,17 @@ Namespace ESS.Bussines
         End Function
 
         ' Subjects of the period with their name and class count.
+        ' One row per subject and scope (ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh the screens filter on); idx_mon = its place in this list.
         Public Function DanhSachMonTinChi() As DataTable
-            Return Q("SELECT m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Ly_thuyet, m.Thuc_hanh, m.Ky_hieu_lop_tc, m.ID_co_so_dao_tao, " &
-                     "(SELECT COUNT(*) FROM PLAN_LopTinChi_TC l WHERE l.ID_mon_tc = m.ID_mon_tc) AS So_lop FROM PLAN_MonTinChi_TC m JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+            Dim dt As DataTable = Q("SELECT m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Ly_thuyet, m.Thuc_hanh, m.Ky_hieu_lop_tc, m.ID_co_so_dao_tao, ISNULL(m.Locked, 0) AS Locked, 0 AS Chon, " &
+                     "p.ID_he, p.Khoa_hoc, p.ID_khoa, p.ID_nganh, p.ID_chuyen_nganh, (SELECT COUNT(*) FROM PLAN_LopTinChi_TC l WHERE l.ID_mon_tc = m.ID_mon_tc) AS So_lop " &
+                     "FROM PLAN_MonTinChi_TC m JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon LEFT JOIN PLAN_PhamViDangKy_TC p ON p.ID_mon_tc = m.ID_mon_tc " &
                      "WHERE m.Ky_dang_ky = @k ORDER BY dm.Ten_mon", P("@k", Ky_dang_ky))
+            dt.Columns.Add("idx_mon", GetType(Integer))
+            For Each r As DataRow In dt.Rows
+                r("idx_mon") = mList.FindIndex(Function(m) m.ID_mon_tc = N(r("ID_mon_tc")))
+            Next
+            Return dt
         End Function
 
         ' Classes of the period with their sessions (the timetable of the period).

@@ -91,7 +91,7 @@ Namespace ESS.Bussines
 
         Private Sub Load()
             ds_sukiens.Items.Clear() : ds_sukiens.Rows.Clear()
-            Dim dt As DataTable = Q("SELECT s.ID, s.ID_lop_tc, l.ID_mon_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, l.So_sv_max, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, " &
+            Dim dt As DataTable = Q("SELECT s.ID, s.ID_lop_tc, l.ID_mon_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, l.So_sv_max, l.So_sv_min, l.So_tiet_tuan, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, " &
                 "s.Thu, s.Tiet, s.So_tiet, s.Ca_hoc, s.ID_phong, p.So_phong, s.ID_cb, gv.Ho_ten, s.Tu_ngay, s.Den_ngay, s.Tu_tuan, s.Den_tuan, s.Loai_tiet, s.Da_xep_lich, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so " &
                 "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
@@ -283,12 +283,27 @@ Namespace ESS.Bussines
 
         ' Sessions of the lecture classes of a subject (ID_mon_tc).
         Public Function DanhSachLopTinChi(ID_mon_tc As Integer) As DataTable
-            Return Sessions(Function(r) N(r("ID_mon_tc")) = ID_mon_tc AndAlso N(r("isThuc_hanh")) = 0)
+            Return Luoi(Sessions(Function(r) N(r("ID_mon_tc")) = ID_mon_tc AndAlso N(r("isThuc_hanh")) = 0))
         End Function
 
         ' Sessions of the practice groups of a lecture class.
         Public Function DanhSachNhomTinChi(ID_lop_tc As Integer) As DataTable
-            Return Sessions(Function(r) N(r("ID_lop_lt")) = ID_lop_tc AndAlso N(r("isThuc_hanh")) <> 0)
+            Return Luoi(Sessions(Function(r) N(r("ID_lop_lt")) = ID_lop_tc AndAlso N(r("isThuc_hanh")) <> 0))
+        End Function
+
+        ' The sessions as the class grids show them: day from 2 (Thu), periods from 1 (Tu_tiet..Den_tiet), shift as CaID, none = empty; no room / lecturer = 0.
+        Private Shared Function Luoi(dt As DataTable) As DataTable
+            For Each c In {"Chon", "CaID", "Tu_tiet", "Den_tiet"}
+                dt.Columns.Add(c, GetType(Integer))
+            Next
+            For Each r As DataRow In dt.Rows
+                Dim placed As Boolean = N(r("Thu"), -1) >= 0 AndAlso N(r("Tiet"), -1) >= 0
+                r("Chon") = 0 : r("CaID") = r("Ca_hoc")
+                If placed Then r("Tu_tiet") = N(r("Tiet")) + 1 : r("Den_tiet") = N(r("Tiet")) + N(r("So_tiet")) : r("Thu") = N(r("Thu")) + 2 Else r("Thu") = DBNull.Value
+                If IsDBNull(r("ID_phong")) Then r("ID_phong") = 0
+                If IsDBNull(r("ID_cb")) Then r("ID_cb") = "0"
+            Next
+            Return dt
         End Function
 
         ' Sessions of every class of the period (Nothing) or of the subjects in the view / Ky_hieu given.

@@ -1,0 +1,108 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The credit-class plan of a registration period (lorlaVia_LopHocPhanTinChi_DanhSach): the period opened from the
+' menu lists its subjects and their classes; a session placed in the grid is checked against the other sessions.
+<Collection("Program")>
+Public Class TimetableClashTests
+    Private Shared Function Id(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' A period (Nam_hoc 2099-2100, the newest, so the chooser offers it first) with one subject and its scope, a room,
+    ' a lecture class A with a practice group A1 and a lecture class B; B meets Thứ 3 periods 1-3 in the room, A1 Thứ 5.
+    Private Shared Function MakePeriod() As Dictionary(Of String, Integer)
+        Dim k As New Dictionary(Of String, Integer)
+        k("he") = Id("INSERT INTO dmHe (Ten_he) VALUES (N'TC-Hệ')")
+        k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Tinh_chat) VALUES (N'TC-Lớp', " & k("he") & ", 2099, 0)")
+        k("ky") = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2099-2100', 1, '2099-09-01', '2099-12-31')")
+        k("mon") = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC-M', N'TC Mạng máy tính')")
+        k("montc") = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & k("ky") & ", " & k("mon") & ", 3, N'TC-M')")
+        Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & k("montc") & ", " & k("he") & ", 2099, 0, 0, 0)")
+        k("phong") = Id("INSERT INTO dmPhongHoc (So_phong) VALUES (N'TC-P1')")
+        Dim lop = Function(name As String, stt As Integer, th As Integer, lt As Integer) Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop) VALUES (" & k("montc") & ", N'" & name & "', " & stt & ", " & th & ", " & lt & ", 0)")
+        k("A") = lop("TC-A", 1, 0, 0)
+        k("A1") = lop("TC-A1", 1, 1, k("A"))
+        k("B") = lop("TC-B", 2, 0, 0)
+        Dim su = Function(l As Integer, thu As Integer, phong As String) Id("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Ca_hoc, ID_phong, Tu_ngay, Den_ngay) VALUES (" & l & ", " & thu & ", 0, 3, 0, " & phong & ", '2099-09-01', '2099-12-31')")
+        k("skA") = su(k("A"), -1, "NULL")
+        k("skA1") = su(k("A1"), 3, k("phong").ToString)
+        k("skB") = su(k("B"), 1, k("phong").ToString)
+        Return k
+    End Function
+
+    Private Shared Sub Remove(k As Dictionary(Of String, Integer))
+        Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc") & ")")
+        Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc"))
+        Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & k("montc"))
+        Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & k("montc"))
+        Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & k("mon"))
+        Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & k("phong"))
+        Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & k("ky"))
+        Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & k("lop"))
+        Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & k("he"))
+    End Sub
+
+    ' Opens the screen on the period (menu "Mở kế hoạch kỳ") and focuses its one subject.
+    Private Shared Function OpenPeriod() As lorlaVia_LopHocPhanTinChi_DanhSach
+        Assert.True(Program.SignIn("admin"))
+        Dim frm As New lorlaVia_LopHocPhanTinChi_DanhSach()
+        frm.Show()
+        Using answer As New Dialogs("Chọn")
+            frm.Open_KeHoachKy.PerformClick()
+        End Using
+        frm.grvHocPhanTC.FocusedRowHandle = 0
+        frm.grvHocPhanTC.SelectRow(0)
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub OpenedPeriod_ListsItsSubjectsAndTheSessionsOfTheirLectureClasses()
+        Dim k = MakePeriod()
+        Try
+            Using frm = OpenPeriod()
+                Assert.Equal("HỌC KỲ 1 NĂM HỌC 2099-2100 ĐỢT 1", frm.lblThongTinDotTinChi.Text)
+                Assert.Equal(1, frm.grvHocPhanTC.RowCount)
+                Assert.Equal("TC Mạng máy tính", frm.grvHocPhanTC.GetRowCellValue(0, "Ten_mon"))
+                Dim v = frm.grvLopTinChiLT_List
+                Assert.Equal({k("A"), k("B")}, Enumerable.Range(0, v.RowCount).Select(Function(h) CInt(v.GetRowCellValue(h, "ID_lop_tc"))).ToArray())
+                Assert.Equal(3, CInt(v.GetRowCellValue(1, "Thu")))
+                Assert.Equal(3, CInt(v.GetRowCellValue(1, "Den_tiet")))
+            End Using
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SessionPlacedOnATakenRoom_IsReportedAndLosesTheRoom_AFreeDayIsSaved()
+        Dim k = MakePeriod()
+        Try
+            Using frm = OpenPeriod()
+                frm.grvLopTinChiLT_List.FocusedRowHandle = 0
+                frm.grvLopTinChiLT_List.SelectRow(0)
+                Dim v = frm.grvLopTinChiTH_List
+                Assert.Equal(k("A1"), CInt(v.GetRowCellValue(0, "ID_lop_tc")))
+                v.FocusedRowHandle = 0
+                v.FocusedColumn = frm.colThu1
+                Using answer As New Dialogs("OK")
+                    v.SetRowCellValue(0, frm.colThu1, 3)
+                    Assert.Contains(answer.Seen, Function(s) s.Contains("Trùng phòng TC-P1"))
+                End Using
+                Dim row = Connect.SelectTable("SELECT Thu, ID_phong FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1")).Rows(0)
+                Assert.Equal(1, CInt(row("Thu")))
+                Assert.True(IsDBNull(row("ID_phong")))
+                Using answer As New Dialogs("OK")
+                    v.SetRowCellValue(0, frm.colThu1, 4)
+                    Assert.Empty(answer.Seen)
+                End Using
+                row = Connect.SelectTable("SELECT Thu, ID_phong FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1")).Rows(0)
+                Assert.Equal(2, CInt(row("Thu")))
+                Assert.Equal(k("phong"), CInt(row("ID_phong")))
+            End Using
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+End Class
