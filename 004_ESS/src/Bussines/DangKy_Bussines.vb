@@ -19,7 +19,8 @@ Namespace ESS.Bussines
         ' Classes the student has registered in the period(s) (Ky_dang_kys: one or a comma list).
         Public Function DanhSachLopDaDangKy(ID_sv As Object, Ky_dang_kys As String, Optional extra As String = "") As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
-            Return Q("SELECT d.ID_sv, d.ID_lop_tc, l.Ten_lop_hp, l.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, m.So_tin_chi, m.Ky_dang_ky, d.Duyet, d.Ngay_dang_ky " &
+            Return Q("SELECT d.ID_sv, d.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop_tc, l.ID_mon_tc, ISNULL(l.ID_lop_lt, 0) AS ID_lop_lt, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, m.So_tin_chi, m.Ky_dang_ky, d.Duyet, d.Ngay_dang_ky, " &
+                     "d.Huy_dang_ky, '' AS Hoc_lai, ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi x WHERE x.ID_lop_tc = l.ID_lop_tc AND ISNULL(x.Huy_dang_ky,0) = 0 AND ISNULL(x.Rut_bot_hoc_phan,0) = 0) AS Con_trong " &
                      "FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                      "WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") ORDER BY dm.Ten_mon", ps.ToArray)
         End Function
@@ -52,12 +53,17 @@ Namespace ESS.Bussines
                 P("@k", N(Ky_dang_ky)), P("@he", mID_he), P("@khoa", mID_khoa), P("@ng", mID_nganh), P("@cn", mID_chuyen_nganh), P("@kh", mKhoa_hoc), P("@sv", mID_sv))
         End Function
 
-        ' Open classes of a subject with their registered count, those the student's class may join listed first.
-        Public Function DanhSachLopDuocDangKy(ID_sv As Object, ID_mon_tc As Integer) As DataTable
-            Return Q("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.So_sv_max, l.So_sv_min, l.isThuc_hanh, l.ID_lop_lt, l.Tu_ngay, l.Den_ngay, " &
+        ' Open classes of a subject (or a comma list of subjects) with their registered count and free places (Con_trong), those the student's class may join listed first.
+        Public Function DanhSachLopDuocDangKy(ID_sv As Object, ID_mon_tcs As Object) As DataTable
+            Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
+            Dim m As String = InList("m", Str(ID_mon_tcs), ps)
+            Return Q("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop_tc, l.STT_lop, l.ID_lops, l.So_sv_max, l.So_sv_min, l.isThuc_hanh, ISNULL(l.ID_lop_lt, 0) AS ID_lop_lt, l.Tu_ngay, l.Den_ngay, " &
+                "mt.ID_mon_tc, mt.ID_mon, dm.Ky_hieu, dm.Ten_mon, mt.So_tin_chi, '' AS Hoc_lai, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky, " &
+                "ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS Con_trong, " &
                 "CASE WHEN EXISTS (SELECT 1 FROM PLAN_PhamViDangKyLop_TC pl JOIN STU_DanhSach ds ON ds.ID_lop = pl.ID_lop WHERE pl.ID_lop_tc = l.ID_lop_tc AND ds.ID_sv = @sv) THEN 1 ELSE 0 END AS Dung_lop " &
-                "FROM PLAN_LopTinChi_TC l WHERE l.ID_mon_tc = @m AND ISNULL(l.Huy_lop,0) = 0 ORDER BY Dung_lop DESC, l.STT_lop", P("@sv", Str(ID_sv)), P("@m", ID_mon_tc))
+                "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC mt ON mt.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = mt.ID_mon " &
+                "WHERE l.ID_mon_tc IN (" & m & ") AND ISNULL(l.Huy_lop,0) = 0 ORDER BY Dung_lop DESC, dm.Ten_mon, l.STT_lop", ps.ToArray)
         End Function
 
         ' The periods (Ky_dang_ky list "1,2") of a term and year; "" when none.

@@ -155,8 +155,10 @@ Namespace ESS.Bussines
 
         Public Function Danh_sach_sinh_vien() As DataTable
             Dim ps As New List(Of SqlParameter)
-            Return Q("SELECT ds.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, hs.ID_gioi_tinh, ds.ID_lop, l.Ten_lop, l.ID_he, l.ID_khoa, l.Khoa_hoc, l.ID_chuyen_nganh, ds.ID_dt_sv, ds.Trang_thai " &
+            Return Q("SELECT ds.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, hs.ID_gioi_tinh, ds.ID_lop, l.Ten_lop, l.ID_he, l.ID_khoa, l.Khoa_hoc, l.ID_chuyen_nganh, ds.ID_dt_sv, ds.Trang_thai, " &
+                     "ISNULL(ds.ID_dt_sv, ISNULL(l.ID_dt, 0)) AS ID_dt, CAST(0 AS BIT) AS Chon, ISNULL(hk.Ten_he, '') AS Ten_he_khac, ISNULL(nk.Ten_nganh, '') AS Ten_nganh_khac " &
                      "FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop l ON l.ID_lop = ds.ID_lop " &
+                     "LEFT JOIN dmHe hk ON hk.ID_he = hs.ID_he_khac LEFT JOIN dmNganh nk ON nk.ID_nganh = hs.ID_nganh_khac " &
                      "WHERE ds.Trang_thai = 0 AND ds.ID_lop IN (" & InList("lop", mID_lops, ps) & ") ORDER BY l.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
     End Class

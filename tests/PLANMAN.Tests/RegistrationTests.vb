@@ -1,0 +1,79 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The registration screens of the main menu: students of administrative classes registered into the credit classes
+' of a registration period.
+<Collection("Program")>
+Public Class RegistrationTests
+    Private Shared Function Id(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' An administrative class with two students, and a period (2099-2100, the newest) with one subject open to all
+    ' and its credit class (40 places) meeting Thứ 2 periods 1-3.
+    Private Shared Function MakeData() As Dictionary(Of String, Integer)
+        Dim k As New Dictionary(Of String, Integer)
+        k("he") = Id("INSERT INTO dmHe (Ten_he) VALUES (N'DK-Hệ')")
+        k("cn") = Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN')")
+        k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Tinh_chat, Ra_truong) VALUES (N'DK-Lớp', " & k("he") & ", 0, 2099, " & k("cn") & ", 0, 0, 0)")
+        For i As Integer = 1 To 2
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'DK-SV" & i & "', N'DK" & i & "', N'Sinh viên thử " & i & "')")
+            Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai, ID_dt_sv) VALUES (N'DK-SV" & i & "', " & k("lop") & ", 0, 0)")
+        Next
+        k("ky") = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2099-2100', 1, '2099-09-01', '2099-12-31')")
+        k("mon") = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'DK-M', N'DK Cơ sở dữ liệu')")
+        k("montc") = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & k("ky") & ", " & k("mon") & ", 3, N'DK-M')")
+        Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & k("montc") & ", 0, 0, 0, 0, 0)")
+        k("ltc") = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_max, ID_lops) VALUES (" & k("montc") & ", N'DK-L1', 1, 0, 0, 0, 40, N'" & k("lop") & "')")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Ca_hoc, Tu_ngay, Den_ngay) VALUES (" & k("ltc") & ", 0, 0, 3, 0, '2099-09-01', '2099-12-31')")
+        Return k
+    End Function
+
+    Private Shared Sub Remove(k As Dictionary(Of String, Integer))
+        Connect.Execute("DELETE FROM Log_DangKy_TC WHERE ID_sv LIKE N'DK-SV%'")
+        Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv LIKE N'DK-SV%'")
+        Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc") & ")")
+        Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc"))
+        Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & k("montc"))
+        Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & k("montc"))
+        Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & k("mon"))
+        Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & k("ky"))
+        Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv LIKE N'DK-SV%'")
+        Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv LIKE N'DK-SV%'")
+        Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & k("lop"))
+        Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & k("cn"))
+        Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & k("he"))
+    End Sub
+
+    Private Shared Function Registered(k As Dictionary(Of String, Integer)) As String()
+        Return Connect.SelectTable("SELECT ID_sv FROM STU_DanhSachLopTinChi WHERE Huy_dang_ky = 0 AND ID_lop_tc = " & k("ltc") & " ORDER BY ID_sv").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ChoNhieu_RegistersTheTickedStudentsInTheTickedCreditClass()
+        Dim k = MakeData()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New Dialogs("OK"), frm As New lorlaVia_DangKyLopHocPhanTinChiChoNhieu()
+                frm.Show()
+                frm.TreeViewLop1.txtTimKiem.Text = "DK-Lớp"
+                frm.TreeViewLop1.btnSearch.PerformClick()
+                Dim sv = frm.grvDanhSach
+                Assert.Equal(2, sv.RowCount)
+                sv.SetRowCellValue(0, "Chon", True)
+                sv.SetRowCellValue(1, "Chon", True)
+                sv.FocusedRowHandle = 1
+                sv.SelectRow(1)
+                Dim hp = frm.grvHocPhan
+                Assert.Equal("DK-L1", hp.GetRowCellValue(0, "Ten_lop_tc"))
+                hp.SetRowCellValue(0, "Chon", True)
+                frm.btnAdd.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Hoàn tất đăng ký"))
+            End Using
+            Assert.Equal({"DK-SV1", "DK-SV2"}, Registered(k))
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+End Class
