@@ -16,13 +16,14 @@ Public Class RegistrationTests
         Dim k As New Dictionary(Of String, Integer)
         k("he") = Id("INSERT INTO dmHe (Ten_he) VALUES (N'DK-Hệ')")
         k("cn") = Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN')")
-        k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Tinh_chat, Ra_truong) VALUES (N'DK-Lớp', " & k("he") & ", 0, 2099, " & k("cn") & ", 0, 0, 0)")
+        k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Tinh_chat, Ra_truong) VALUES (N'DK-Lớp', " & k("he") & ", 0, 2099, " & k("cn") & ", 99901, 0, 0)")
         For i As Integer = 1 To 2
             Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'DK-SV" & i & "', N'DK" & i & "', N'Sinh viên thử " & i & "')")
             Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai, ID_dt_sv) VALUES (N'DK-SV" & i & "', " & k("lop") & ", 0, 0)")
         Next
         k("ky") = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2099-2100', 1, '2099-09-01', '2099-12-31')")
         k("mon") = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'DK-M', N'DK Cơ sở dữ liệu')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (99901, " & k("mon") & ", 1, 3)")
         k("montc") = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & k("ky") & ", " & k("mon") & ", 3, N'DK-M')")
         Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & k("montc") & ", 0, 0, 0, 0, 0)")
         k("ltc") = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_max, ID_lops) VALUES (" & k("montc") & ", N'DK-L1', 1, 0, 0, 0, 40, N'" & k("lop") & "')")
@@ -37,6 +38,7 @@ Public Class RegistrationTests
         Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc"))
         Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & k("montc"))
         Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & k("montc"))
+        Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 99901")
         Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & k("mon"))
         Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & k("ky"))
         Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv LIKE N'DK-SV%'")
@@ -70,6 +72,36 @@ Public Class RegistrationTests
                 hp.SetRowCellValue(0, "Chon", True)
                 frm.btnAdd.PerformClick()
                 Assert.Contains(answer.Seen, Function(s) s.Contains("Hoàn tất đăng ký"))
+            End Using
+            Assert.Equal({"DK-SV1", "DK-SV2"}, Registered(k))
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LopHanhChinh_RegistersTheClassStudentsInTheChosenCreditClassOfASubject()
+        Dim k = MakeData()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New Dialogs("OK"), frm As New lorlaVia_DangKyLopHocPhanTinChi_LopHanhChinh()
+                frm.Show()
+                frm.trvLop.txtTimKiem.Text = "DK-Lớp"
+                frm.trvLop.btnSearch.PerformClick()
+                Assert.Equal("DK Cơ sở dữ liệu", frm.grvMonHoc.GetRowCellValue(0, "Ten_mon"))
+                frm.grvMonHoc.FocusedRowHandle = 0
+                frm.grvMonHoc.SelectRow(0)
+                Dim hp = frm.grvHocPhan
+                Assert.Equal("DK-L1", hp.GetRowCellValue(0, "Ten_lop_tc"))
+                hp.SelectRow(0)
+                hp.SetRowCellValue(0, "Chon", True)
+                Dim sv = frm.grvDanhSachSinhVien
+                Assert.Equal(2, sv.RowCount)
+                sv.SetRowCellValue(0, "Chon", True)
+                sv.SetRowCellValue(1, "Chon", True)
+                frm.btnDangKy.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Hoàn tất đăng ký"))
+                Assert.Equal(38, CInt(hp.GetRowCellValue(0, "Con_trong")))
             End Using
             Assert.Equal({"DK-SV1", "DK-SV2"}, Registered(k))
         Finally

@@ -88,15 +88,18 @@ Namespace ESS.Bussines
         ' Students of the classes (comma list) who have not registered a class of subject ID_mon in period ID_dk.
         Public Function HienThi_ESSDanhSachSinhVienChuaDangKyHocPhan(ID_dk As Integer, ID_mon As Integer, ID_lops As String) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@k", ID_dk), P("@m", ID_mon)}
-            Return Q("SELECT ds.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, ds.ID_lop, l.Ten_lop, CAST(0 AS BIT) AS Chon FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop l ON l.ID_lop = ds.ID_lop " &
+            Return Q("SELECT ds.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, ds.ID_lop, l.Ten_lop, CAST(0 AS BIT) AS Chon, CAST(0 AS BIT) AS Da_dang_ky FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop l ON l.ID_lop = ds.ID_lop " &
                 "WHERE ds.Trang_thai = 0 AND ds.ID_lop IN (" & InList("lop", ID_lops, ps) & ") AND NOT EXISTS (SELECT 1 FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC lt ON lt.ID_lop_tc = d.ID_lop_tc " &
                 "JOIN PLAN_MonTinChi_TC mt ON mt.ID_mon_tc = lt.ID_mon_tc WHERE d.ID_sv = ds.ID_sv AND mt.Ky_dang_ky = @k AND mt.ID_mon = @m AND " & Registered & ") ORDER BY l.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
 
         ' Classes of subject ID_mon in period ID_dk with their registered count.
         Public Function HienThi_ESSDanhSachLopHocPhanTheoMon(ID_dk As Integer, ID_mon As Integer) As DataTable
-            Return Q("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, m.ID_mon_tc, l.So_sv_max, l.isThuc_hanh, l.ID_lop_lt, (SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky " &
-                     "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = @k AND m.ID_mon = @m AND ISNULL(l.Huy_lop,0) = 0 ORDER BY l.STT_lop",
+            Return Q("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop_tc, l.STT_lop, m.ID_mon_tc, m.ID_mon, dm.Ten_mon, l.So_sv_max, l.isThuc_hanh, ISNULL(l.ID_lop_lt, 0) AS ID_lop_lt, l.Ghi_chu AS Ghi_chu_lop, " &
+                     "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky, " &
+                     "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_luong_dang_ky, " &
+                     "ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS Con_trong " &
+                     "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon WHERE m.Ky_dang_ky = @k AND m.ID_mon = @m AND ISNULL(l.Huy_lop,0) = 0 ORDER BY l.STT_lop",
                      P("@k", ID_dk), P("@m", ID_mon))
         End Function
     End Class
