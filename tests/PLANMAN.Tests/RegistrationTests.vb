@@ -108,4 +108,39 @@ Public Class RegistrationTests
             Remove(k)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub MoKhoaTKB_ApprovesTheTickedRequestsOfThePeriod()
+        Dim year As Integer = Date.Now.Year + 5
+        Dim namHoc As String = year & "-" & (year + 1)
+        Dim kh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim ky = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '2030-09-01', '2030-12-31')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'DK-GV', N'DK-GV', N'Giảng viên yêu cầu')")
+        Dim r1 = Id("INSERT INTO Plan_DangKyMoKhoaTKB (Ky_dang_ky, ID_cb_yeu_cau, Noi_dung, Duyet) VALUES (" & ky & ", N'DK-GV', N'Mở 1', 0)")
+        Dim r2 = Id("INSERT INTO Plan_DangKyMoKhoaTKB (Ky_dang_ky, ID_cb_yeu_cau, Noi_dung, Duyet) VALUES (" & ky & ", N'DK-GV', N'Mở 2', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New Dialogs("OK"), frm As New lorlaVia_DangKyMoKhoaTKB()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = year
+                frm.luDot.EditValue = ky
+                Dim v = frm.grvDanhSach
+                Assert.Equal(2, v.RowCount)
+                Assert.Equal("Tổng có 2 yêu cầu, 2 yêu cầu chưa duyệt", v.ViewCaption)
+                v.SetRowCellValue(Enumerable.Range(0, 2).First(Function(h) CInt(v.GetRowCellValue(h, "ID")) = r2), "Chon", True)
+                frm.btnDuyet.PerformClick()
+                Assert.Equal("Tổng có 2 yêu cầu, 1 yêu cầu chưa duyệt", v.ViewCaption)
+            End Using
+            Dim rows = Connect.SelectTable("SELECT ID, Duyet, ID_cb_xu_ly FROM Plan_DangKyMoKhoaTKB WHERE Ky_dang_ky = " & ky & " ORDER BY ID").Rows
+            Assert.False(CBool(rows(0)("Duyet")))
+            Assert.True(CBool(rows(1)("Duyet")))
+            Assert.Equal(gobjUser.UserID, CStr(rows(1)("ID_cb_xu_ly")))
+        Finally
+            Connect.Execute("DELETE FROM Plan_DangKyMoKhoaTKB WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'DK-GV'")
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
+        End Try
+    End Sub
 End Class
