@@ -15,8 +15,9 @@ Public Class RegistrationTests
     Private Shared Function MakeData() As Dictionary(Of String, Integer)
         Dim k As New Dictionary(Of String, Integer)
         k("he") = Id("INSERT INTO dmHe (Ten_he) VALUES (N'DK-Hệ')")
+        k("khoa") = Id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'DK-Khoa')")
         k("cn") = Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN')")
-        k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Tinh_chat, Ra_truong) VALUES (N'DK-Lớp', " & k("he") & ", 0, 2099, " & k("cn") & ", 99901, 0, 0)")
+        k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Tinh_chat, Ra_truong) VALUES (N'DK-Lớp', " & k("he") & ", " & k("khoa") & ", 2099, " & k("cn") & ", 99901, 0, 0)")
         For i As Integer = 1 To 2
             Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'DK-SV" & i & "', N'DK" & i & "', N'Sinh viên thử " & i & "')")
             Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai, ID_dt_sv) VALUES (N'DK-SV" & i & "', " & k("lop") & ", 0, 0)")
@@ -44,6 +45,7 @@ Public Class RegistrationTests
         Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv LIKE N'DK-SV%'")
         Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv LIKE N'DK-SV%'")
         Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & k("lop"))
+        Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & k("khoa"))
         Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & k("cn"))
         Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & k("he"))
     End Sub
@@ -141,6 +143,24 @@ Public Class RegistrationTests
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'DK-GV'")
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PhamVi_NarrowsFacultiesAndIntakesToTheChosenProgrammeType()
+        Dim k = MakeData()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New Dialogs("OK"), frm As New lorlaVia_LopHocPhanTinChi_PhamVi()
+                frm.Show()
+                frm.cmbID_he.SelectedValue = k("he")
+                Assert.Equal({k("khoa")}, CType(frm.cmbID_khoa.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CInt(r("ID_khoa"))).ToArray())
+                frm.cmbID_khoa.SelectedValue = k("khoa")
+                Assert.Equal({2099}, CType(frm.cmbKhoa_hoc.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CInt(r("Khoa_hoc"))).ToArray())
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Remove(k)
         End Try
     End Sub
 End Class

@@ -101,7 +101,7 @@ Namespace ESS.Bussines
         End Function
 
         Public Function Khoa_hoc1() As DataTable
-            Return Sel("DISTINCT l.Khoa_hoc, l.Khoa_hoc AS Khoa_hoc1", , "l.Khoa_hoc")
+            Return Sel("DISTINCT l.Khoa_hoc, l.Khoa_hoc AS Khoa_hoc1, l.ID_he, l.ID_khoa", , "l.Khoa_hoc")
         End Function
 
         Public Function Khoa_hoc_By_He() As DataTable
