@@ -1922,7 +1922,10 @@ CREATE TABLE dbo.[STU_DanhSach] (
     [ID_sv] NVARCHAR(50),
     [ToChuyenNganh] BIT DEFAULT 0,
     [ToKhongChuyenNganh] BIT DEFAULT 0,
-    [Trang_thai] INT
+    [Trang_thai] INT,
+    [Cu_tuyen] BIT DEFAULT 0,
+    [Dia_chi] BIT DEFAULT 0,
+    [Ngoai_ngan_sach] BIT DEFAULT 0
 )
 GO
 
@@ -1967,8 +1970,9 @@ CREATE TABLE dbo.[STU_DanhSachLopTinChi] (
     [So_tin_chi_LT] FLOAT,
     [So_tin_chi_TH] FLOAT,
     [Thong_tin_lich_hoc] NVARCHAR(MAX),
-    [Tinh_chat] INT,
-    [Tinh_chat_mon] INT
+    [Tinh_chat] NVARCHAR(200),
+    [Tinh_chat_mon] INT,
+    [So_tien_nop] FLOAT
 )
 GO
 

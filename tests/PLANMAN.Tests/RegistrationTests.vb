@@ -20,7 +20,7 @@ Public Class RegistrationTests
         k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Tinh_chat, Ra_truong) VALUES (N'DK-Lớp', " & k("he") & ", " & k("khoa") & ", 2099, " & k("cn") & ", 99901, 0, 0)")
         For i As Integer = 1 To 2
             Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'DK-SV" & i & "', N'DK" & i & "', N'Sinh viên thử " & i & "')")
-            Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai, ID_dt_sv) VALUES (N'DK-SV" & i & "', " & k("lop") & ", 0, 0)")
+            Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai, ID_dt_sv) VALUES (N'DK-SV" & i & "', " & k("lop") & ", 0, 99901)")
         Next
         k("ky") = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2099-2100', 1, '2099-09-01', '2099-12-31')")
         k("mon") = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'DK-M', N'DK Cơ sở dữ liệu')")
@@ -160,6 +160,41 @@ Public Class RegistrationTests
                 Assert.Empty(answer.Seen)
             End Using
         Finally
+            Remove(k)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheoKeHoach_RegistersTheStudentInTheCreditClassChosenForAPlannedSubject()
+        Dim k = MakeData()
+        Dim year As Integer = Date.Now.Year + 5
+        Connect.Execute("UPDATE PLAN_HocKyDangKy_TC SET Nam_hoc = N'" & year & "-" & (year + 1) & "' WHERE Ky_dang_ky = " & k("ky"))
+        Dim kh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Assert.True(Program.SignIn("admin"))
+            ' The school's computers write dates day first (the screen's SQL reads them with style 103).
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Using answer As New Dialogs("Yes"), frm As New lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = year
+                frm.cmbHocKy.SelectedValue = 1
+                frm.luDot.EditValue = k("ky")
+                frm.txtMa_sv.Text = "DK1"
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.txtMa_sv, {New KeyEventArgs(Keys.Enter)})
+                Assert.Equal("DK Cơ sở dữ liệu", frm.grvDanhSachMon.GetRowCellValue(0, "Ten_mon"))
+                Dim v = frm.bgrvDanhSach
+                Assert.Equal("DK-L1", v.GetRowCellValue(0, "Ten_lop_tc"))
+                v.FocusedRowHandle = 0
+                v.FocusedColumn = frm.colDang_ky
+                v.ShowEditor()
+                v.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("thành công"))
+            End Using
+            Assert.Equal({"DK-SV1"}, Registered(k))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
             Remove(k)
         End Try
     End Sub

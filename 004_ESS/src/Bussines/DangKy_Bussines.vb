@@ -20,19 +20,19 @@ Namespace ESS.Bussines
         Public Function DanhSachLopDaDangKy(ID_sv As Object, Ky_dang_kys As String, Optional extra As String = "") As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
             Return Q("SELECT d.ID_sv, d.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop_tc, l.ID_mon_tc, ISNULL(l.ID_lop_lt, 0) AS ID_lop_lt, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, m.So_tin_chi, m.Ky_dang_ky, d.Duyet, d.Ngay_dang_ky, " &
-                     "d.Huy_dang_ky, '' AS Hoc_lai, ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi x WHERE x.ID_lop_tc = l.ID_lop_tc AND ISNULL(x.Huy_dang_ky,0) = 0 AND ISNULL(x.Rut_bot_hoc_phan,0) = 0) AS Con_trong " &
+                     "d.Huy_dang_ky, ISNULL(d.Rut_bot_hoc_phan, 0) AS Rut_bot_hoc_phan, ISNULL(d.Hoc_lai, 0) AS Hoc_lai, ISNULL(d.So_tien_nop, 0) AS So_tien_nop, ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi x WHERE x.ID_lop_tc = l.ID_lop_tc AND ISNULL(x.Huy_dang_ky,0) = 0 AND ISNULL(x.Rut_bot_hoc_phan,0) = 0) AS Con_trong " &
                      "FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                      "WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") ORDER BY dm.Ten_mon", ps.ToArray)
         End Function
 
         Private Const TkbCols As String = "SELECT s.ID_lop_tc, l.Ten_lop_hp, l.ID_mon_tc, dm.Ten_mon, s.Thu AS thu, s.Tiet AS tiet, s.So_tiet, s.Tu_ngay, s.Den_ngay, s.Tu_tuan, s.Den_tuan, p.So_phong AS Ten_phong, gv.Ho_ten " &
-            "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+            ", s.Ca_hoc, s.ID_phong, s.ID_cb FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
             "LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb "
 
         ' Sessions of the classes the student has registered.
         Public Function TKBLopDaDangKy(ID_sv As Object, Ky_dang_kys As String, Optional extra As String = "") As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
-            Return Q(TkbCols & "JOIN STU_DanhSachLopTinChi d ON d.ID_lop_tc = s.ID_lop_tc WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") AND s.Thu >= 0 " &
+            Return Q(TkbCols.Replace(" FROM ", ", d.Huy_dang_ky, d.Rut_bot_hoc_phan FROM ") & "JOIN STU_DanhSachLopTinChi d ON d.ID_lop_tc = s.ID_lop_tc WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") AND s.Thu >= 0 " &
                      "ORDER BY s.Thu, s.Tiet", ps.ToArray)
         End Function
 
@@ -45,12 +45,13 @@ Namespace ESS.Bussines
 
         ' Subjects of the period open to this student's programme (PLAN_PhamViDangKy_TC; 0 in a scope column = any).
         Public Function DanhSachHocPhanDuocDangKy(Ky_dang_ky As Object) As DataTable
-            Return Q("SELECT DISTINCT m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Tu_chon FROM PLAN_MonTinChi_TC m JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+            Return Q("SELECT DISTINCT m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Tu_chon, '' AS Hoc_lai, '' AS Diem_chu, " &
+                "(SELECT MIN(ct.Ky_thu) FROM PLAN_ChuongTrinhDaoTaoChiTiet ct WHERE ct.ID_dt = @dt AND ct.ID_mon = m.ID_mon) AS Ky_thu FROM PLAN_MonTinChi_TC m JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                 "WHERE m.Ky_dang_ky = @k AND (@he = 0 OR EXISTS (SELECT 1 FROM PLAN_PhamViDangKy_TC p WHERE p.ID_mon_tc = m.ID_mon_tc AND (ISNULL(p.ID_he,0) = 0 OR p.ID_he = @he) " &
                 "AND (ISNULL(p.ID_khoa,0) = 0 OR p.ID_khoa = @khoa) AND (ISNULL(p.ID_nganh,0) = 0 OR p.ID_nganh = @ng) AND (ISNULL(p.ID_chuyen_nganh,0) = 0 OR p.ID_chuyen_nganh = @cn) " &
                 "AND (ISNULL(p.Khoa_hoc,0) = 0 OR p.Khoa_hoc = @kh)) OR EXISTS (SELECT 1 FROM PLAN_LopTinChi_TC l JOIN PLAN_PhamViDangKyLop_TC pl ON pl.ID_lop_tc = l.ID_lop_tc " &
                 "JOIN STU_DanhSach ds ON ds.ID_lop = pl.ID_lop WHERE l.ID_mon_tc = m.ID_mon_tc AND ds.ID_sv = @sv)) ORDER BY dm.Ten_mon",
-                P("@k", N(Ky_dang_ky)), P("@he", mID_he), P("@khoa", mID_khoa), P("@ng", mID_nganh), P("@cn", mID_chuyen_nganh), P("@kh", mKhoa_hoc), P("@sv", mID_sv))
+                P("@k", N(Ky_dang_ky)), P("@he", mID_he), P("@khoa", mID_khoa), P("@ng", mID_nganh), P("@cn", mID_chuyen_nganh), P("@kh", mKhoa_hoc), P("@sv", mID_sv), P("@dt", mID_dt))
         End Function
 
         ' Open classes of a subject (or a comma list of subjects) with their registered count and free places (Con_trong), those the student's class may join listed first.
