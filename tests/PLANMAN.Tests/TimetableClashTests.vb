@@ -105,4 +105,20 @@ Public Class TimetableClashTests
             Remove(k)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub DeletingTheFocusedLectureClass_RemovesItWithItsSessions()
+        Dim k = MakePeriod()
+        Try
+            Using frm = OpenPeriod(), answer As New Dialogs("Yes")
+                frm.grvLopTinChiLT_List.FocusedRowHandle = 1
+                frm.cmdXoa_ESSLTC.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Xoá thành công"))
+            End Using
+            Assert.Equal({k("A"), k("A1")}, Connect.SelectTable("SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc") & " ORDER BY ID_lop_tc").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skB"))))
+        Finally
+            Remove(k)
+        End Try
+    End Sub
 End Class
