@@ -21,7 +21,7 @@ Public Class TimetableClashTests
         k("montc") = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & k("ky") & ", " & k("mon") & ", 3, N'TC-M')")
         Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & k("montc") & ", " & k("he") & ", 2099, 0, 0, 0)")
         k("phong") = Id("INSERT INTO dmPhongHoc (So_phong) VALUES (N'TC-P1')")
-        Dim lop = Function(name As String, stt As Integer, th As Integer, lt As Integer) Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop) VALUES (" & k("montc") & ", N'" & name & "', " & stt & ", " & th & ", " & lt & ", 0)")
+        Dim lop = Function(name As String, stt As Integer, th As Integer, lt As Integer) Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_min, So_sv_max, So_tiet_tuan) VALUES (" & k("montc") & ", N'" & name & "', " & stt & ", " & th & ", " & lt & ", 0, 10, 40, 3)")
         k("A") = lop("TC-A", 1, 0, 0)
         k("A1") = lop("TC-A1", 1, 1, k("A"))
         k("B") = lop("TC-B", 2, 0, 0)
@@ -117,6 +117,23 @@ Public Class TimetableClashTests
             End Using
             Assert.Equal({k("A"), k("A1")}, Connect.SelectTable("SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc") & " ORDER BY ID_lop_tc").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
             Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skB"))))
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UpdatingTheClasses_SavesTheEditedPlacesAndTheFreePlaces()
+        Dim k = MakePeriod()
+        Try
+            Using frm = OpenPeriod(), answer As New Dialogs("OK")
+                frm.grvLopTinChiLT_List.SelectRow(0)
+                frm.grvLopTinChiLT_List.SetRowCellValue(0, frm.colSo_sv_max, 55)
+                frm.cmdCapNhat_LopTinCHi.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Cập nhật thành công"))
+            End Using
+            Dim r = Connect.SelectTable("SELECT Ten_lop_hp, So_sv_max, Cho_trong FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("A")).Rows(0)
+            Assert.Equal({"TC-A", "55", "55"}, {CStr(r(0)), CStr(r(1)), CStr(r(2))})
         Finally
             Remove(k)
         End Try

@@ -224,8 +224,11 @@ Namespace ESS.Bussines
             Return X("UPDATE PLAN_LopTinChi_TC SET " & String.Join(", ", LopCols.Split(","c).Select(Function(c) c.Trim & " = @" & c.Trim)) & " WHERE ID_lop_tc = @ID_lop_tc", ps.ToArray)
         End Function
 
+        ' The quick edit of a class (its edit form and the plan's grid): places, dates, shift and periods a week only.
         Public Function CapNhat_ESSLopTinChiEdit(o As ESSLopTinChi, ID_lop_tc As Integer) As Integer
-            Return CapNhat_ESSLopTinChi(o, ID_lop_tc)
+            Return X("UPDATE PLAN_LopTinChi_TC SET So_sv_min = @min, So_sv_max = @max, Tu_ngay = @tu, Den_ngay = @den, Ca_hoc = @ca, So_tiet_tuan = @tt WHERE ID_lop_tc = @l",
+                     P("@min", o.So_sv_min), P("@max", o.So_sv_max), P("@tu", If(o.Tu_ngay = Date.MinValue, DBNull.Value, CType(o.Tu_ngay, Object))),
+                     P("@den", If(o.Den_ngay = Date.MinValue, DBNull.Value, CType(o.Den_ngay, Object))), P("@ca", o.Ca_hoc), P("@tt", o.So_tiet_tuan), P("@l", ID_lop_tc))
         End Function
 
         ' Updates the class and makes its registration scope the administrative classes of ID_lops; gives back ID_lop_tc.
