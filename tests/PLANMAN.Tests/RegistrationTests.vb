@@ -82,6 +82,31 @@ Public Class RegistrationTests
     End Sub
 
     <Fact>
+    Public Sub ChoNhieu_CancelsTheTickedRegistrationOfTheTickedStudents()
+        Dim k = MakeData()
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Rut_bot_hoc_phan, Duyet) VALUES (N'DK-SV1', " & k("ltc") & ", 0, 0, 1), (N'DK-SV2', " & k("ltc") & ", 0, 0, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New Dialogs("OK"), frm As New lorlaVia_DangKyLopHocPhanTinChiChoNhieu()
+                frm.Show()
+                frm.TreeViewLop1.txtTimKiem.Text = "DK-Lớp"
+                frm.TreeViewLop1.btnSearch.PerformClick()
+                Dim sv = frm.grvDanhSach
+                sv.SetRowCellValue(0, "Chon", True)
+                sv.SetRowCellValue(1, "Chon", True)
+                sv.SelectRow(0)
+                Assert.Equal("DK-L1", frm.grvHocPhanDangKy.GetRowCellValue(0, "Ten_lop_tc"))
+                frm.grvHocPhanDangKy.SetRowCellValue(0, "Chon", True)
+                frm.btnDelete.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Đã lưu thành công"))
+            End Using
+            Assert.Empty(Registered(k))
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LopHanhChinh_RegistersTheClassStudentsInTheChosenCreditClassOfASubject()
         Dim k = MakeData()
         Try

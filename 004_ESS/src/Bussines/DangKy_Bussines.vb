@@ -20,7 +20,7 @@ Namespace ESS.Bussines
         Public Function DanhSachLopDaDangKy(ID_sv As Object, Ky_dang_kys As String, Optional extra As String = "") As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
             Return Q("SELECT d.ID_sv, d.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop_tc, l.ID_mon_tc, ISNULL(l.ID_lop_lt, 0) AS ID_lop_lt, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, m.So_tin_chi, m.Ky_dang_ky, d.Duyet, d.Ngay_dang_ky, " &
-                     "d.Huy_dang_ky, ISNULL(d.Rut_bot_hoc_phan, 0) AS Rut_bot_hoc_phan, ISNULL(d.Hoc_lai, 0) AS Hoc_lai, ISNULL(d.So_tien_nop, 0) AS So_tien_nop, ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi x WHERE x.ID_lop_tc = l.ID_lop_tc AND ISNULL(x.Huy_dang_ky,0) = 0 AND ISNULL(x.Rut_bot_hoc_phan,0) = 0) AS Con_trong " &
+                     "d.Huy_dang_ky, ISNULL(d.Rut_bot_hoc_phan, 0) AS Rut_bot_hoc_phan, d.Hoc_lai, ISNULL(d.So_tien_nop, 0) AS So_tien_nop, ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi x WHERE x.ID_lop_tc = l.ID_lop_tc AND ISNULL(x.Huy_dang_ky,0) = 0 AND ISNULL(x.Rut_bot_hoc_phan,0) = 0) AS Con_trong " &
                      "FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                      "WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") ORDER BY dm.Ten_mon", ps.ToArray)
         End Function
