@@ -33,6 +33,7 @@ Public Class RegistrationTests
     End Function
 
     Private Shared Sub Remove(k As Dictionary(Of String, Integer))
+        If k.ContainsKey("kh") Then Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & k("kh"))
         Connect.Execute("DELETE FROM Log_DangKy_TC WHERE ID_sv LIKE N'DK-SV%'")
         Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv LIKE N'DK-SV%'")
         Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc") & ")")
@@ -189,37 +190,63 @@ Public Class RegistrationTests
         End Try
     End Sub
 
+    ' The plan screen on the period (moved to a school year the screen offers) with student DK1 entered by code.
+    Private Shared Function OpenTheoKeHoach(k As Dictionary(Of String, Integer)) As lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
+        Dim year As Integer = Date.Now.Year + 5
+        Connect.Execute("UPDATE PLAN_HocKyDangKy_TC SET Nam_hoc = N'" & year & "-" & (year + 1) & "' WHERE Ky_dang_ky = " & k("ky"))
+        k("kh") = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
+        Assert.True(Program.SignIn("admin"))
+        Dim frm As New lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach()
+        frm.Show()
+        frm.cmbNamHoc.SelectedValue = year
+        frm.cmbHocKy.SelectedValue = 1
+        frm.luDot.EditValue = k("ky")
+        frm.txtMa_sv.Text = "DK1"
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.txtMa_sv, {New KeyEventArgs(Keys.Enter)})
+        Assert.Equal("DK Cơ sở dữ liệu", frm.grvDanhSachMon.GetRowCellValue(0, "Ten_mon"))
+        Assert.Equal("DK-L1", frm.bgrvDanhSach.GetRowCellValue(0, "Ten_lop_tc"))
+        Return frm
+    End Function
+
+    ' Presses the button the class grid shows in the column for the first class.
+    Private Shared Sub PressInRow(v As DevExpress.XtraGrid.Views.BandedGrid.BandedGridView, column As DevExpress.XtraGrid.Columns.GridColumn)
+        v.FocusedRowHandle = 0
+        v.FocusedColumn = column
+        v.ShowEditor()
+        v.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+    End Sub
+
     <Fact>
     Public Sub TheoKeHoach_RegistersTheStudentInTheCreditClassChosenForAPlannedSubject()
         Dim k = MakeData()
-        Dim year As Integer = Date.Now.Year + 5
-        Connect.Execute("UPDATE PLAN_HocKyDangKy_TC SET Nam_hoc = N'" & year & "-" & (year + 1) & "' WHERE Ky_dang_ky = " & k("ky"))
-        Dim kh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Try
-            Assert.True(Program.SignIn("admin"))
             ' The school's computers write dates day first (the screen's SQL reads them with style 103).
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
-            Using answer As New Dialogs("Yes"), frm As New lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach()
-                frm.Show()
-                frm.cmbNamHoc.SelectedValue = year
-                frm.cmbHocKy.SelectedValue = 1
-                frm.luDot.EditValue = k("ky")
-                frm.txtMa_sv.Text = "DK1"
-                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.txtMa_sv, {New KeyEventArgs(Keys.Enter)})
-                Assert.Equal("DK Cơ sở dữ liệu", frm.grvDanhSachMon.GetRowCellValue(0, "Ten_mon"))
-                Dim v = frm.bgrvDanhSach
-                Assert.Equal("DK-L1", v.GetRowCellValue(0, "Ten_lop_tc"))
-                v.FocusedRowHandle = 0
-                v.FocusedColumn = frm.colDang_ky
-                v.ShowEditor()
-                v.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+            Using answer As New Dialogs("Yes"), frm = OpenTheoKeHoach(k)
+                PressInRow(frm.bgrvDanhSach, frm.colDang_ky)
                 Assert.Contains(answer.Seen, Function(s) s.Contains("thành công"))
             End Using
             Assert.Equal({"DK-SV1"}, Registered(k))
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
-            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
+            Remove(k)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheoKeHoach_CancelsTheStudentsRegistrationAndFreesItsPlace()
+        Dim k = MakeData()
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Rut_bot_hoc_phan, Duyet) VALUES (N'DK-SV1', " & k("ltc") & ", 0, 0, 1)")
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET Cho_trong = 39 WHERE ID_lop_tc = " & k("ltc"))
+        Try
+            Using answer As New Dialogs("Yes"), frm = OpenTheoKeHoach(k)
+                PressInRow(frm.bgrvDanhSach, frm.colHuy)
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Xác nhận Hủy đăng ký"))
+            End Using
+            Assert.Empty(Registered(k))
+            Assert.Equal(40, CInt(Connect.ExecuteScalar("SELECT Cho_trong FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("ltc"))))
+        Finally
             Remove(k)
         End Try
     End Sub
