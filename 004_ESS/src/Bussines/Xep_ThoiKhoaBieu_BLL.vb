@@ -412,12 +412,32 @@ Namespace ESS.Bussines
             End Select
         End Function
 
-        ' Other events of a class / room / lecturer (per loai; "" or 0 = all) in the weeks of the plan, with their week.
+        ' Other events of a class / room / lecturer (per loai; the school's own when loai 0 comes with the number 0) laid out as the
+        ' screens show them: one row per day (Thu from 2) and period (Ca from 0, Tiet from 1), one column "T.<ID_kh_tuan>" per week
+        ' of the plan from Tu_tuan to Den_tuan (0 = open) holding the note of the event there.
         Public Function LoadLichNgoaiKhoa(Loai As Integer, ID_kh As Integer, Hoc_ky As Integer, Nam_hoc As String, ID As Object, Tu_tuan As Integer, Den_tuan As Integer) As DataTable
-            Dim tb = KhacTable(Loai)
-            Return Q("SELECT k.*, t.ID_kh_tuan, (DATEDIFF(day, t.Tu_ngay, k.Ngay)) AS Thu FROM " & tb.Item1 & " k JOIN PLAN_KeHoachTuan t ON t.ID_kh = k.ID_kh AND k.Ngay BETWEEN t.Tu_ngay AND t.Den_ngay " &
-                     "WHERE k.ID_kh = @kh AND (@tu = 0 OR t.Tuan_thu >= @tu) AND (@den = 0 OR t.Tuan_thu <= @den) AND (@id = '' OR @id = '0' OR CAST(k." & tb.Item2 & " AS NVARCHAR(50)) = @id) ORDER BY k.Ngay, k.Tu_tiet",
-                     P("@kh", ID_kh), P("@tu", Tu_tuan), P("@den", Den_tuan), P("@id", Str(ID)))
+            Dim tb = If(Loai = EnumNConst_TC.eLOAI_SK.LOPSH AndAlso TypeOf ID Is Integer, Tuple.Create("PLAN_SuKienKhacTinChi_TC", ""), KhacTable(Loai))
+            Dim weeks As New KeHoachTuan_BLL(ID_kh, Tu_tuan, Den_tuan)
+            Dim dt As New DataTable
+            dt.Columns.Add("Thu", GetType(Integer)) : dt.Columns.Add("Ca", GetType(Integer)) : dt.Columns.Add("Tiet", GetType(Integer))
+            For i As Integer = 0 To weeks.Count - 1
+                dt.Columns.Add("T." & weeks.KeHoachTuan(i).ID_kh_tuan, GetType(String))
+            Next
+            For d As Integer = EnumNConst.Thu_bat_dau To EnumNConst.Thu_ket_thuc
+                For t As Integer = 0 To EnumNConst.So_tiet_ngay - 1
+                    dt.Rows.Add(d + 2, t, t + 1)
+                Next
+            Next
+            Dim ev = Q("SELECT k.Noi_dung, k.Tu_tiet, k.Den_tiet, t.ID_kh_tuan, DATEDIFF(day, t.Tu_ngay, k.Ngay) AS Thu FROM " & tb.Item1 & " k JOIN PLAN_KeHoachTuan t ON t.ID_kh = k.ID_kh AND k.Ngay BETWEEN t.Tu_ngay AND t.Den_ngay " &
+                       "WHERE k.ID_kh = @kh" & If(tb.Item2 = "", "", " AND CAST(k." & tb.Item2 & " AS NVARCHAR(50)) = @id"), P("@kh", ID_kh), P("@id", Str(ID)))
+            For Each r As DataRow In ev.Rows
+                Dim col As String = "T." & N(r("ID_kh_tuan")), d As Integer = N(r("Thu"))
+                If Not dt.Columns.Contains(col) OrElse d < EnumNConst.Thu_bat_dau OrElse d > EnumNConst.Thu_ket_thuc Then Continue For
+                For t As Integer = Math.Max(0, N(r("Tu_tiet"))) To Math.Min(EnumNConst.So_tiet_ngay - 1, N(r("Den_tiet")))
+                    dt.Rows((d - EnumNConst.Thu_bat_dau) * EnumNConst.So_tiet_ngay + t)(col) = Str(r("Noi_dung"))
+                Next
+            Next
+            Return dt
         End Function
 
         Private Sub ThemKhac(table As String, col As String, id As Object, ID_kh_tuan As Integer, Thu As Integer, Tiet As Integer, So_tiet As Integer, Noi_dung As String)

@@ -172,13 +172,14 @@ Namespace C1.Win.C1FlexGrid
             Dim drv = BoundRow(row)
             If drv IsNot Nothing Then
                 Dim f = BoundField(col)
-                If f IsNot Nothing Then
-                    Dim v = drv(f)
-                    Return If(v Is DBNull.Value, Nothing, v)
-                End If
+                If f IsNot Nothing Then Return drv(f)
             End If
             Dim o As Object = Nothing
-            _rows(row).Data.TryGetValue(_cols(col), o)
+            ' a bound grid shows its field captions in the first fixed row
+            If Not _rows(row).Data.TryGetValue(_cols(col), o) AndAlso row = 0 AndAlso _rows.Fixed > 0 AndAlso BoundField(col) IsNot Nothing Then
+                Dim fc = _view.Table.Columns(BoundField(col))
+                Return If(String.IsNullOrEmpty(fc.Caption), fc.ColumnName, fc.Caption)
+            End If
             Return o
         End Function
 
@@ -217,7 +218,7 @@ Namespace C1.Win.C1FlexGrid
 
         Public Function GetDataDisplay(row As Integer, col As Integer) As String
             Dim v = GetData(row, col)
-            If v Is Nothing Then Return ""
+            If v Is Nothing OrElse v Is DBNull.Value Then Return ""
             Return v.ToString()
         End Function
 
@@ -315,6 +316,17 @@ Namespace C1.Win.C1FlexGrid
                 LayoutChanged()
             End Set
         End Property
+
+        ''' <summary>On a bound grid the fixed columns stand before the fields: more of them are put in front, fewer taken away.</summary>
+        Friend Sub FixedColsChanging(oldFixed As Integer, newFixed As Integer)
+            If _view Is Nothing Then Return
+            For i = oldFixed To newFixed - 1
+                _cols.Insert(oldFixed)
+            Next
+            For i = newFixed To oldFixed - 1
+                If _cols.Count > newFixed Then _cols.Remove(newFixed)
+            Next
+        End Sub
 
         Private Sub OnViewChanged(sender As Object, e As ListChangedEventArgs)
             If _view Is Nothing Then Return
@@ -611,7 +623,7 @@ Namespace C1.Win.C1FlexGrid
         Public Function GetMergedRange(row As Integer, col As Integer) As CellRange
             If AllowMerging = AllowMergingEnum.Spill AndAlso GetDataDisplay(row, col) <> "" Then
                 Dim e = col
-                While e + 1 < _cols.Count AndAlso GetData(row, e + 1) Is Nothing
+                While e + 1 < _cols.Count AndAlso GetDataDisplay(row, e + 1) = ""
                     e += 1
                 End While
                 Return GetCellRange(row, col, row, e)

@@ -200,7 +200,9 @@ Namespace C1.Win.C1FlexGrid
                 Return _fixed
             End Get
             Set(value As Integer)
-                _fixed = Math.Max(0, value)
+                value = Math.Max(0, value)
+                If TypeOf CObj(Me) Is ColumnCollection AndAlso Grid IsNot Nothing Then Grid.FixedColsChanging(_fixed, value)
+                _fixed = value
                 If Count < _fixed Then Count = _fixed Else Changed()
             End Set
         End Property

@@ -1,0 +1,79 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Timetable screens whose flex grid lays the database's events out by day, period and week.
+<Collection("Program")>
+Public Class TimetableGridTests
+    ' A year plan 2091-2092 with weeks 1 and 2 (from Monday 2091-09-03) forming term 1, and a class of a level; returns ID_kh, weeks, level, class.
+    Friend Shared Function MakePlan() As Integer()
+        Dim kh = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'2091-2092') SELECT @@IDENTITY"))
+        Dim w1 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 1, '2091-09-03', '2091-09-09') SELECT @@IDENTITY"))
+        Dim w2 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 2, '2091-09-10', '2091-09-16') SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'2091-2092', 1, 2)")
+        Dim he = CInt(Connect.ExecuteScalar("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'TKB', N'Hệ thử TKB') SELECT @@IDENTITY"))
+        Dim lop = CInt(Connect.ExecuteScalar("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc) VALUES (N'TKB-L1', " & he & ", 2091) SELECT @@IDENTITY"))
+        Return {kh, w1, w2, he, lop}
+    End Function
+
+    Friend Shared Sub DropPlan(ids As Integer())
+        Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & ids(0))
+        Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & ids(0))
+        Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'2091-2092'")
+        Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & ids(4))
+        Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & ids(3))
+    End Sub
+
+    ' The grid row showing day thu (2 = Monday) and period tiet (from 1).
+    Private Shared Function RowOf(fg As C1.Win.C1FlexGrid.C1FlexGrid, thu As Integer, tiet As Integer) As Integer
+        Return Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).First(Function(r) CInt(fg(r, "Thu")) = thu AndAlso CInt(fg(r, "Tiet")) = tiet)
+    End Function
+
+    <Fact>
+    Public Sub LichNgoaiKhoaLop_ShowsTheClassEventsByDayPeriodAndWeek_AndAddsTheSelectedCells()
+        Dim ids = MakePlan()
+        Connect.Execute("INSERT INTO PLAN_SuKienKhacLopTinChi_TC (ID_lop, ID_kh, Tuan_thu, Ngay, Tu_tiet, Den_tiet, Noi_dung) VALUES (" & ids(4) & ", " & ids(0) & ", 2, '2091-09-12', 2, 3, N'Sinh hoạt lớp')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmLichNgoaiKhoaLop()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = ids(0)
+                frm.cmbID_he.SelectedValue = ids(3)
+                frm.cmbKhoa_hoc.SelectedValue = 2091
+                frm.cmbID_lop.SelectedValue = ids(4)
+                Dim fg = frm.fg
+                Dim w2 = fg.Cols.IndexOf("T." & ids(2))
+                Assert.Equal("T." & ids(2), fg(0, w2))
+                Assert.Equal(2, CInt(fg(2, w2)))
+                For Each tiet In {3, 4}
+                    Assert.Equal(CObj("Sinh hoạt lớp"), fg(RowOf(fg, 4, tiet), w2))
+                Next
+                Assert.Equal(DBNull.Value, fg(RowOf(fg, 4, 5), w2))
+                Assert.Equal(DBNull.Value, fg(RowOf(fg, 3, 3), w2))
+                Assert.Equal("Sáng", fg(RowOf(fg, 4, 3), 1))
+                Assert.Same(fg.Styles("LyThuyet_Style"), fg.GetCellStyle(RowOf(fg, 4, 3), w2))
+                ' the user selects Monday, period 1 of week 1 and adds an event with a note
+                Dim r = RowOf(fg, 2, 1), w1 = fg.Cols.IndexOf("T." & ids(1))
+                fg.Select(r, w1)
+                Using answer As New Timer With {.Interval = 50}
+                    AddHandler answer.Tick, Sub()
+                                                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                                    If TypeOf f Is frmNote Then CType(f, frmNote).Note = "Chào cờ" : CType(f, frmNote).btnDongY.PerformClick() Else f.Close()
+                                                Next
+                                            End Sub
+                    answer.Start()
+                    frm.cmdKeHoach.PerformClick()
+                End Using
+                Assert.Equal(CObj("Chào cờ"), fg(RowOf(fg, 2, 3), fg.Cols.IndexOf("T." & ids(1))))
+            End Using
+            Dim added = Connect.SelectTable("SELECT Ngay, Tu_tiet, Den_tiet FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_lop = " & ids(4) & " AND Noi_dung = N'Chào cờ'")
+            Assert.Equal(1, added.Rows.Count)
+            Assert.Equal(New Date(2091, 9, 3), CDate(added.Rows(0)("Ngay")))
+            Assert.Equal({0, 2}, {CInt(added.Rows(0)("Tu_tiet")), CInt(added.Rows(0)("Den_tiet"))})
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_lop = " & ids(4))
+            DropPlan(ids)
+        End Try
+    End Sub
+End Class
