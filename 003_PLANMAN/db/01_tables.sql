@@ -1295,6 +1295,13 @@ CREATE TABLE dbo.[PLAN_KeHoachTuan] (
 )
 GO
 
+CREATE TABLE dbo.[PLAN_KeHoachTuan_Lock] (
+    [ID_kh_tuan] INT,
+    [UserID] INT,
+    [Lock] BIT DEFAULT 0
+)
+GO
+
 CREATE TABLE dbo.[PLAN_KhoaHoc_CaHoc] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Ca_hoc] INT,

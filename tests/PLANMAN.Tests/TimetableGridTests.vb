@@ -76,4 +76,57 @@ Public Class TimetableGridTests
             DropPlan(ids)
         End Try
     End Sub
+    ' Answers the modal dialogs that open while a button runs: pick(form) fills and confirms the one it knows (True), the rest are closed.
+    Friend Shared Function Answering(pick As Func(Of Form, Boolean)) As Timer
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   If Not pick(f) Then f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_ShowsTheWeeksSessionsOfTheDepartmentsSubjectsByClass()
+        Dim ids = MakePlan()
+        Dim bm = CInt(Connect.ExecuteScalar("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn TKB') SELECT @@IDENTITY"))
+        Dim sessions As New List(Of Integer), mons As New List(Of Integer), kms As New List(Of Integer)
+        For Each m In {Tuple.Create("TKB-M1", bm, 1), Tuple.Create("TKB-M2", 0, 2)}
+            mons.Add(CInt(Connect.ExecuteScalar("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'" & m.Item1 & "', N'Môn " & m.Item1 & "', " & m.Item2 & ") SELECT @@IDENTITY")))
+            kms.Add(CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mons.Last & ", 1, N'2091-2092') SELECT @@IDENTITY")))
+            Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Top_thu, Da_xep_lich) VALUES (" & kms.Last & ", " & ids(2) & ", " & m.Item3 & ", 0, 2, 1, 1)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmThoiKhoaBieuMain()
+                frm.Show()
+                Using Answering(Function(f)
+                                    Dim o = TryCast(f, frmTKB_open)
+                                    If o Is Nothing Then Return False
+                                    o.lstNamhoc.SelectedValue = "2091-2092" : o.radKy1.Checked = True : o.cmdOpen.PerformClick()
+                                    Return True
+                                End Function)
+                    frm.cmdOpen.PerformClick()
+                    frm.cmbTuan.SelectedValue = ids(2)
+                    frm.cmbID_bo_mon.SelectedValue = bm
+                End Using
+                Dim fg = frm.fgLop
+                Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, 0)) = "TKB-L1")
+                Assert.Equal("Thứ 3", fg(0, fg.Cols.IndexOf("1.0")))
+                Assert.Equal(CObj("TKB-M1" & vbCrLf), fg(r, "1.0"))
+                Assert.Equal(CObj("TKB-M1" & vbCrLf), fg(r, "1.1"))
+                Assert.Equal(DBNull.Value, fg(r, "1.2"))
+                Assert.Equal(DBNull.Value, fg(r, "2.0"))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2))
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & bm)
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan_Lock WHERE ID_kh_tuan = " & ids(2))
+            DropPlan(ids)
+        End Try
+    End Sub
 End Class

@@ -499,7 +499,7 @@ Namespace ESS.Bussines
                     Dim s = ds_sukiens.Items(i)
                     If s.Thu < EnumNConst.Thu_bat_dau OrElse s.Thu > EnumNConst.Thu_ket_thuc OrElse s.Tiet < 0 OrElse Not pick(s, r.Item1) Then Continue For
                     For p As Integer = s.Tiet To Math.Min(s.Tiet + Math.Max(s.So_tiet, 1) - 1, EnumNConst.So_tiet_ngay - 1)
-                        row(s.Thu & "." & p) = text(i)
+                        row(s.Thu & "." & p) = text(i) & If(s.Locked, vbCr, "")
                     Next
                 Next
             Next
@@ -512,28 +512,32 @@ Namespace ESS.Bussines
                 P("@h", N(ID_he)), P("@kh", N(Khoa_hoc)), P("@k", N(ID_khoa))).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))))
             Dim lops As DataTable = Danhsach_lop()
             Dim rows = Enumerable.Range(0, lops.Rows.Count).Where(Function(i) ok.Contains(N(lops.Rows(i)("ID_lop")))).Select(Function(i) Tuple.Create(CObj(N(lops.Rows(i)("ID_lop"))), Str(lops.Rows(i)("Ten_lop")), i))
-            Return Report("Ten_lop", rows, Function(s, id) s.ID_lop = CInt(id), Function(i) ds_sukiens.Ky_hieu(i) & vbCr & ds_sukiens.Ten_phong(i))
+            Return Report("Ten_lop", rows, Function(s, id) s.ID_lop = CInt(id), Function(i) ds_sukiens.Ky_hieu(i) & vbCrLf & ds_sukiens.Ten_phong(i))
         End Function
 
         ' Lecturers (Nothing = all with sessions this week).
         Public Function Baocao_PLAN__giaovien(ID_bm As Object) As DataTable
             Dim src As DataTable = If(ID_bm Is Nothing, Danhsach_giaovien(), Danhsach_giaovien(ID_bm))
             Dim rows = Enumerable.Range(0, src.Rows.Count).Select(Function(i) Tuple.Create(CObj(Str(src.Rows(i)("ID_cb"))), Str(src.Rows(i)("Ten_giaovien")), i))
-            Return Report("Ten_giaovien", rows, Function(s, id) s.ID_cb = CStr(id), Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ky_hieu(i) & vbCr & ds_sukiens.Ten_phong(i))
+            Return Report("Ten_giaovien", rows, Function(s, id) s.ID_cb = CStr(id), Function(i) ds_sukiens.Items(i).Ten_lop & vbCrLf & ds_sukiens.Ky_hieu(i) & vbCrLf & ds_sukiens.Ten_phong(i))
         End Function
 
         Public Function Baocao_PLAN__giaovien_Print(ID_bm As Object) As DataTable
             Return Baocao_PLAN__giaovien(ID_bm)
         End Function
 
+        ' The classes' timetable limited to the sessions of the department's subjects (dmMonHoc.ID_bm).
         Public Function Baocao_PLAN__bomon(ID_bm As Object) As DataTable
-            Return Baocao_PLAN__giaovien(If(ID_bm, 0))
+            Dim mons As New HashSet(Of Integer)(Q("SELECT ID_mon FROM dmMonHoc WHERE ID_bm = @bm", P("@bm", N(ID_bm))).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))))
+            Dim lops As DataTable = Danhsach_lop()
+            Dim rows = Enumerable.Range(0, lops.Rows.Count).Where(Function(i) ds_sukiens.Items.Any(Function(s) s.ID_lop = N(lops.Rows(i)("ID_lop")) AndAlso mons.Contains(s.ID_mon))).Select(Function(i) Tuple.Create(CObj(N(lops.Rows(i)("ID_lop"))), Str(lops.Rows(i)("Ten_lop")), i))
+            Return Report("Ten_lop", rows, Function(s, id) s.ID_lop = CInt(id) AndAlso mons.Contains(s.ID_mon), Function(i) ds_sukiens.Ky_hieu(i) & vbCrLf & ds_sukiens.Ten_phong(i))
         End Function
 
         Public Function Baocao_PLAN__phong() As DataTable
             Dim ph As DataTable = Danhsach_phong()
             Dim rows = Enumerable.Range(0, ph.Rows.Count).Select(Function(i) Tuple.Create(CObj(N(ph.Rows(i)("ID_phong"))), Str(ph.Rows(i)("Ten_phong")), i))
-            Return Report("Ten_phong", rows, Function(s, id) s.ID_phong = CInt(id), Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ky_hieu(i))
+            Return Report("Ten_phong", rows, Function(s, id) s.ID_phong = CInt(id), Function(i) ds_sukiens.Items(i).Ten_lop & vbCrLf & ds_sukiens.Ky_hieu(i))
         End Function
 
         Public Function Baocao_PLAN__phong_Print() As DataTable
