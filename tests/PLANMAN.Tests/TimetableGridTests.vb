@@ -56,13 +56,11 @@ Public Class TimetableGridTests
                 ' the user selects Monday, period 1 of week 1 and adds an event with a note
                 Dim r = RowOf(fg, 2, 1), w1 = fg.Cols.IndexOf("T." & ids(1))
                 fg.Select(r, w1)
-                Using answer As New Timer With {.Interval = 50}
-                    AddHandler answer.Tick, Sub()
-                                                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                                    If TypeOf f Is frmNote Then CType(f, frmNote).Note = "Chào cờ" : CType(f, frmNote).btnDongY.PerformClick() Else f.Close()
-                                                Next
-                                            End Sub
-                    answer.Start()
+                Using answer As New Modals(Function(f)
+                                     If Not TypeOf f Is frmNote Then Return False
+                                     CType(f, frmNote).Note = "Chào cờ" : CType(f, frmNote).btnDongY.PerformClick()
+                                     Return True
+                                 End Function)
                     frm.cmdKeHoach.PerformClick()
                 End Using
                 Assert.Equal(CObj("Chào cờ"), fg(RowOf(fg, 2, 3), fg.Cols.IndexOf("T." & ids(1))))
@@ -76,17 +74,33 @@ Public Class TimetableGridTests
             DropPlan(ids)
         End Try
     End Sub
-    ' Answers the modal dialogs that open while a button runs: pick(form) fills and confirms the one it knows (True), the rest are closed.
-    Friend Shared Function Answering(pick As Func(Of Form, Boolean)) As Timer
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                   If Not pick(f) Then f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
+    ' Answers the modal dialogs that open while a test presses buttons: pick(form) fills and confirms the one it knows (True);
+    ' a report preview gives its page texts to Texts; the rest are closed.
+    Friend Class Modals
+        Implements IDisposable
+        Public ReadOnly Texts As New List(Of String)
+        Private ReadOnly mTimer As New Timer With {.Interval = 50}
+        Private ReadOnly mDone As New HashSet(Of Form)
+
+        Public Sub New(Optional pick As Func(Of Form, Boolean) = Nothing)
+            AddHandler mTimer.Tick, Sub()
+                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso mDone.Add(x)).ToList()
+                                            If TypeOf f Is DevExpress.XtraReports.UI.ReportPreviewForm Then
+                                                Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
+                                                Texts.AddRange(report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(x) x.Text))
+                                            End If
+                                            f.BeginInvoke(New MethodInvoker(Sub()
+                                                                                If pick Is Nothing OrElse Not pick(f) Then f.Close()
+                                                                            End Sub))
+                                        Next
+                                    End Sub
+            mTimer.Start()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            mTimer.Dispose()
+        End Sub
+    End Class
 
     <Fact>
     Public Sub ThoiKhoaBieuMain_ShowsTheWeeksSessionsOfTheDepartmentsSubjectsByClass()
@@ -102,7 +116,7 @@ Public Class TimetableGridTests
             Assert.True(Program.SignIn("admin"))
             Using frm As New frmThoiKhoaBieuMain()
                 frm.Show()
-                Using Answering(Function(f)
+                Using answer As New Modals(Function(f)
                                     Dim o = TryCast(f, frmTKB_open)
                                     If o Is Nothing Then Return False
                                     o.lstNamhoc.SelectedValue = "2091-2092" : o.radKy1.Checked = True : o.cmdOpen.PerformClick()
@@ -113,6 +127,12 @@ Public Class TimetableGridTests
                     frm.cmbID_bo_mon.SelectedValue = bm
                 End Using
                 Dim fg = frm.fgLop
+                Using shown As New Modals()
+                    frm.cmdPrint_PLAN__Truong.PerformClick()
+                    Assert.Contains("TKB-L1", shown.Texts)
+                    Assert.Contains("THỜI KHÓA BIỂU TUẦN THỨ 2", shown.Texts)
+                    Assert.Equal(2, shown.Texts.Where(Function(t) t.StartsWith("TKB-M1")).Count())
+                End Using
                 Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, 0)) = "TKB-L1")
                 Assert.Equal("Thứ 3", fg(0, fg.Cols.IndexOf("1.0")))
                 Assert.Equal(CObj("TKB-M1" & vbCrLf), fg(r, "1.0"))
