@@ -5,21 +5,22 @@ Imports PLANMAN
 ' Timetable screens whose flex grid lays the database's events out by day, period and week.
 <Collection("Program")>
 Public Class TimetableGridTests
-    ' A year plan 2091-2092 with weeks 1 and 2 (from Monday 2091-09-03) forming term 1, and a class of a level; returns ID_kh, weeks, level, class.
-    Friend Shared Function MakePlan() As Integer()
-        Dim kh = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'2091-2092') SELECT @@IDENTITY"))
-        Dim w1 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 1, '2091-09-03', '2091-09-09') SELECT @@IDENTITY"))
-        Dim w2 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 2, '2091-09-10', '2091-09-16') SELECT @@IDENTITY"))
-        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'2091-2092', 1, 2)")
+    ' A year plan y-(y+1) with weeks 1 and 2 (from y-09-03) forming term 1, and a class of a level; returns ID_kh, weeks, level, class, y.
+    Friend Shared Function MakePlan(Optional y As Integer = 2091) As Integer()
+        Dim nh = "N'" & y & "-" & (y + 1) & "'"
+        Dim kh = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (" & nh & ") SELECT @@IDENTITY"))
+        Dim w1 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 1, '" & y & "-09-03', '" & y & "-09-09') SELECT @@IDENTITY"))
+        Dim w2 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 2, '" & y & "-09-10', '" & y & "-09-16') SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, " & nh & ", 1, 2)")
         Dim he = CInt(Connect.ExecuteScalar("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'TKB', N'Hệ thử TKB') SELECT @@IDENTITY"))
-        Dim lop = CInt(Connect.ExecuteScalar("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc) VALUES (N'TKB-L1', " & he & ", 2091) SELECT @@IDENTITY"))
-        Return {kh, w1, w2, he, lop}
+        Dim lop = CInt(Connect.ExecuteScalar("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L1', " & he & ", 2091, 0) SELECT @@IDENTITY"))
+        Return {kh, w1, w2, he, lop, y}
     End Function
 
     Friend Shared Sub DropPlan(ids As Integer())
         Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & ids(0))
         Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & ids(0))
-        Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'2091-2092'")
+        Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & ids(5) & "-" & (ids(5) + 1) & "'")
         Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & ids(4))
         Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & ids(3))
     End Sub

@@ -122,11 +122,29 @@ Namespace ESS.Bussines
             Return Lich(Function(s) True)
         End Function
 
-        ' Sessions of the classes open to the administrative classes (comma list; "0" = all), by subject.
+        ' The credit classes open to the administrative classes (comma list; "0" = all), by subject, one row each: its lecturers,
+        ' placed sessions a week, administrative classes and one column Thu_0..Thu_6 per day holding the sessions placed then.
         Public Function LoadThoiKhoaBieu_SortByMon(ID_lops As String) As DataTable
             Dim keep As New HashSet(Of Integer)(If(ID_lops, "").Split(","c).Where(Function(x) IsNumeric(x) AndAlso CInt(x) > 0).Select(Function(x) CInt(x)))
-            Dim dt As DataTable = Lich(Function(s) keep.Count = 0 OrElse s.ID_lops.Any(Function(x) keep.Contains(x)))
-            dt.DefaultView.Sort = "Ten_mon, STT_lop, Thu, Tiet"
+            Dim dt As New DataTable
+            For Each c In {"ID_lop_tc", "ID_mon", "ID_bm", "ID_khoa", "STT_lop", "So_buoi_tuan"} : dt.Columns.Add(c, GetType(Integer)) : Next
+            For Each c In {"Ky_hieu", "Ten_mon", "Ten_lop_tc", "Ho_ten", "Ten_lop", "Thu_0", "Thu_1", "Thu_2", "Thu_3", "Thu_4", "Thu_5", "Thu_6"} : dt.Columns.Add(c, GetType(String)) : Next
+            dt.Columns.Add("isMonChung", GetType(Boolean))
+            Dim khoa As Dictionary(Of Integer, Integer) = Q("SELECT ID_bm, ID_khoa FROM dmBoMon").Rows.Cast(Of DataRow).ToDictionary(Function(r) N(r("ID_bm")), Function(r) N(r("ID_khoa")))
+            Dim lop As Dictionary(Of Integer, String) = Q("SELECT ID_lop, Ten_lop FROM STU_Lop").Rows.Cast(Of DataRow).ToDictionary(Function(r) N(r("ID_lop")), Function(r) Str(r("Ten_lop")))
+            For Each l In bllLopTinChi.GetListLopTinChi.Where(Function(x) keep.Count = 0 OrElse x.ID_lops.Any(Function(i) keep.Contains(i)))
+                Dim id As Integer = l.ID_lop_tc
+                Dim sks = listSuKien.Where(Function(s) s.ID_lop_tc = id).ToList
+                Dim r As DataRow = dt.Rows.Add(id, l.ID_mon, l.ID_khoa_mon, If(khoa.ContainsKey(l.ID_khoa_mon), khoa(l.ID_khoa_mon), 0), l.STT_lop, sks.Where(Function(s) s.isXep).Count,
+                    l.Ky_hieu, l.Ten_mon, l.Ten_lop_tc, String.Join(", ", sks.Select(Function(s) s.Ho_ten).Where(Function(h) h <> "").Distinct),
+                    String.Join(", ", l.ID_lops.Where(Function(i) lop.ContainsKey(i)).Select(Function(i) lop(i))))
+                r("isMonChung") = sks.Any(Function(s) s.isMonChung)
+                For Each sk In sks.Where(Function(s) s.isXep AndAlso s.Thu <= 6).OrderBy(Function(s) s.Tiet)
+                    Dim text As String = sk.Ten_lop_tc & vbCrLf & "Tiết: " & (sk.Tiet + 1) & "-" & (sk.So_tiet + sk.Tiet) & "(Tuần:" & sk.Tu_tuan_trong_dot & "-" & sk.Den_tuan_trong_dot & ")" & vbCrLf & "P: " & sk.So_phong
+                    r("Thu_" & sk.Thu) = If(IsDBNull(r("Thu_" & sk.Thu)), text, r("Thu_" & sk.Thu).ToString & vbCrLf & "-----------" & vbCrLf & text)
+                Next
+            Next
+            dt.DefaultView.Sort = "Ten_mon, STT_lop"
             Return dt.DefaultView.ToTable
         End Function
 
