@@ -412,12 +412,32 @@ Namespace ESS.Bussines
             End Select
         End Function
 
-        ' Other events of a class / room / lecturer (per loai; "" or 0 = all) in the weeks of the plan, with their week.
+        ' Other events of a class / room / lecturer (per loai; the school's own when loai 0 comes with the number 0) laid out as the
+        ' screens show them: one row per day (Thu from 2) and period (Ca from 0, Tiet from 1), one column "T.<ID_kh_tuan>" per week
+        ' of the plan from Tu_tuan to Den_tuan (0 = open) holding the note of the event there.
         Public Function LoadLichNgoaiKhoa(Loai As Integer, ID_kh As Integer, Hoc_ky As Integer, Nam_hoc As String, ID As Object, Tu_tuan As Integer, Den_tuan As Integer) As DataTable
-            Dim tb = KhacTable(Loai)
-            Return Q("SELECT k.*, t.ID_kh_tuan, (DATEDIFF(day, t.Tu_ngay, k.Ngay)) AS Thu FROM " & tb.Item1 & " k JOIN PLAN_KeHoachTuan t ON t.ID_kh = k.ID_kh AND k.Ngay BETWEEN t.Tu_ngay AND t.Den_ngay " &
-                     "WHERE k.ID_kh = @kh AND (@tu = 0 OR t.Tuan_thu >= @tu) AND (@den = 0 OR t.Tuan_thu <= @den) AND (@id = '' OR @id = '0' OR CAST(k." & tb.Item2 & " AS NVARCHAR(50)) = @id) ORDER BY k.Ngay, k.Tu_tiet",
-                     P("@kh", ID_kh), P("@tu", Tu_tuan), P("@den", Den_tuan), P("@id", Str(ID)))
+            Dim tb = If(Loai = EnumNConst_TC.eLOAI_SK.LOPSH AndAlso TypeOf ID Is Integer, Tuple.Create("PLAN_SuKienKhacTinChi_TC", ""), KhacTable(Loai))
+            Dim weeks As New KeHoachTuan_BLL(ID_kh, Tu_tuan, Den_tuan)
+            Dim dt As New DataTable
+            dt.Columns.Add("Thu", GetType(Integer)) : dt.Columns.Add("Ca", GetType(Integer)) : dt.Columns.Add("Tiet", GetType(Integer))
+            For i As Integer = 0 To weeks.Count - 1
+                dt.Columns.Add("T." & weeks.KeHoachTuan(i).ID_kh_tuan, GetType(String))
+            Next
+            For d As Integer = EnumNConst.Thu_bat_dau To EnumNConst.Thu_ket_thuc
+                For t As Integer = 0 To EnumNConst.So_tiet_ngay - 1
+                    dt.Rows.Add(d + 2, t, t + 1)
+                Next
+            Next
+            Dim ev = Q("SELECT k.Noi_dung, k.Tu_tiet, k.Den_tiet, t.ID_kh_tuan, DATEDIFF(day, t.Tu_ngay, k.Ngay) AS Thu FROM " & tb.Item1 & " k JOIN PLAN_KeHoachTuan t ON t.ID_kh = k.ID_kh AND k.Ngay BETWEEN t.Tu_ngay AND t.Den_ngay " &
+                       "WHERE k.ID_kh = @kh" & If(tb.Item2 = "", "", " AND CAST(k." & tb.Item2 & " AS NVARCHAR(50)) = @id"), P("@kh", ID_kh), P("@id", Str(ID)))
+            For Each r As DataRow In ev.Rows
+                Dim col As String = "T." & N(r("ID_kh_tuan")), d As Integer = N(r("Thu"))
+                If Not dt.Columns.Contains(col) OrElse d < EnumNConst.Thu_bat_dau OrElse d > EnumNConst.Thu_ket_thuc Then Continue For
+                For t As Integer = Math.Max(0, N(r("Tu_tiet"))) To Math.Min(EnumNConst.So_tiet_ngay - 1, N(r("Den_tiet")))
+                    dt.Rows((d - EnumNConst.Thu_bat_dau) * EnumNConst.So_tiet_ngay + t)(col) = Str(r("Noi_dung"))
+                Next
+            Next
+            Return dt
         End Function
 
         Private Sub ThemKhac(table As String, col As String, id As Object, ID_kh_tuan As Integer, Thu As Integer, Tiet As Integer, So_tiet As Integer, Noi_dung As String)
@@ -479,7 +499,7 @@ Namespace ESS.Bussines
                     Dim s = ds_sukiens.Items(i)
                     If s.Thu < EnumNConst.Thu_bat_dau OrElse s.Thu > EnumNConst.Thu_ket_thuc OrElse s.Tiet < 0 OrElse Not pick(s, r.Item1) Then Continue For
                     For p As Integer = s.Tiet To Math.Min(s.Tiet + Math.Max(s.So_tiet, 1) - 1, EnumNConst.So_tiet_ngay - 1)
-                        row(s.Thu & "." & p) = text(i)
+                        row(s.Thu & "." & p) = text(i) & If(s.Locked, vbCr, "")
                     Next
                 Next
             Next
@@ -492,28 +512,32 @@ Namespace ESS.Bussines
                 P("@h", N(ID_he)), P("@kh", N(Khoa_hoc)), P("@k", N(ID_khoa))).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))))
             Dim lops As DataTable = Danhsach_lop()
             Dim rows = Enumerable.Range(0, lops.Rows.Count).Where(Function(i) ok.Contains(N(lops.Rows(i)("ID_lop")))).Select(Function(i) Tuple.Create(CObj(N(lops.Rows(i)("ID_lop"))), Str(lops.Rows(i)("Ten_lop")), i))
-            Return Report("Ten_lop", rows, Function(s, id) s.ID_lop = CInt(id), Function(i) ds_sukiens.Ky_hieu(i) & vbCr & ds_sukiens.Ten_phong(i))
+            Return Report("Ten_lop", rows, Function(s, id) s.ID_lop = CInt(id), Function(i) ds_sukiens.Ky_hieu(i) & vbCrLf & ds_sukiens.Ten_phong(i))
         End Function
 
         ' Lecturers (Nothing = all with sessions this week).
         Public Function Baocao_PLAN__giaovien(ID_bm As Object) As DataTable
             Dim src As DataTable = If(ID_bm Is Nothing, Danhsach_giaovien(), Danhsach_giaovien(ID_bm))
             Dim rows = Enumerable.Range(0, src.Rows.Count).Select(Function(i) Tuple.Create(CObj(Str(src.Rows(i)("ID_cb"))), Str(src.Rows(i)("Ten_giaovien")), i))
-            Return Report("Ten_giaovien", rows, Function(s, id) s.ID_cb = CStr(id), Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ky_hieu(i) & vbCr & ds_sukiens.Ten_phong(i))
+            Return Report("Ten_giaovien", rows, Function(s, id) s.ID_cb = CStr(id), Function(i) ds_sukiens.Items(i).Ten_lop & vbCrLf & ds_sukiens.Ky_hieu(i) & vbCrLf & ds_sukiens.Ten_phong(i))
         End Function
 
         Public Function Baocao_PLAN__giaovien_Print(ID_bm As Object) As DataTable
             Return Baocao_PLAN__giaovien(ID_bm)
         End Function
 
+        ' The classes' timetable limited to the sessions of the department's subjects (dmMonHoc.ID_bm).
         Public Function Baocao_PLAN__bomon(ID_bm As Object) As DataTable
-            Return Baocao_PLAN__giaovien(If(ID_bm, 0))
+            Dim mons As New HashSet(Of Integer)(Q("SELECT ID_mon FROM dmMonHoc WHERE ID_bm = @bm", P("@bm", N(ID_bm))).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))))
+            Dim lops As DataTable = Danhsach_lop()
+            Dim rows = Enumerable.Range(0, lops.Rows.Count).Where(Function(i) ds_sukiens.Items.Any(Function(s) s.ID_lop = N(lops.Rows(i)("ID_lop")) AndAlso mons.Contains(s.ID_mon))).Select(Function(i) Tuple.Create(CObj(N(lops.Rows(i)("ID_lop"))), Str(lops.Rows(i)("Ten_lop")), i))
+            Return Report("Ten_lop", rows, Function(s, id) s.ID_lop = CInt(id) AndAlso mons.Contains(s.ID_mon), Function(i) ds_sukiens.Ky_hieu(i) & vbCrLf & ds_sukiens.Ten_phong(i))
         End Function
 
         Public Function Baocao_PLAN__phong() As DataTable
             Dim ph As DataTable = Danhsach_phong()
             Dim rows = Enumerable.Range(0, ph.Rows.Count).Select(Function(i) Tuple.Create(CObj(N(ph.Rows(i)("ID_phong"))), Str(ph.Rows(i)("Ten_phong")), i))
-            Return Report("Ten_phong", rows, Function(s, id) s.ID_phong = CInt(id), Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ky_hieu(i))
+            Return Report("Ten_phong", rows, Function(s, id) s.ID_phong = CInt(id), Function(i) ds_sukiens.Items(i).Ten_lop & vbCrLf & ds_sukiens.Ky_hieu(i))
         End Function
 
         Public Function Baocao_PLAN__phong_Print() As DataTable
