@@ -9,24 +9,28 @@ Public Class PlanTests
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
-    ' Runs act on the first modal dialog of type T that opens (a dialog the screen opens to ask for its settings);
-    ' other modal dialogs (messages) are noted in seen and closed.
-    Private Shared Function OnDialog(Of T As Form)(act As Action(Of T), seen As List(Of String)) As Timer
+    ' Acts once on each modal form that opens (act gets the form: a dialog the screen opens to ask for its settings),
+    ' then closes it when still open; notes each one's title and labels in seen.
+    Friend Shared Function OnModal(seen As List(Of String), Optional act As Action(Of Form) = Nothing) As Timer
         Dim tm As New Timer With {.Interval = 50}
-        Dim done As Boolean = False
+        Dim done As New HashSet(Of Form)
         AddHandler tm.Tick, Sub()
-                                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                    If TypeOf f Is T AndAlso Not done Then
-                                        done = True
-                                        act(CType(f, T))
-                                    Else
-                                        seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                                        f.Close()
-                                    End If
+                                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso done.Add(x)).ToList()
+                                    seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                    If act IsNot Nothing Then act(f)
+                                    If Not f.IsDisposed Then f.Close()
                                 Next
                             End Sub
         tm.Start()
         Return tm
+    End Function
+
+    ' The texts on the pages of the report preview the last print button showed (then closed).
+    Friend Shared Function PreviewTexts() As List(Of String)
+        Dim f = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last()
+        Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
+        f.Close()
+        Return report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(b) b.Text).ToList()
     End Function
 
     ' A year plan with a term of two weeks; returns the plan and its week ids.
@@ -47,10 +51,11 @@ Public Class PlanTests
     Private Shared Function OpenTermPlan(namHoc As String, seen As List(Of String)) As frmKeHoachMonChiTietList_New
         Dim frm As New frmKeHoachMonChiTietList_New()
         frm.Show()
-        Using open = OnDialog(Of frmKeHoachMonChiTietOpen)(Sub(d)
-                                                               d.luHocKyNamHoc.EditValue = "1;" & namHoc
-                                                               d.cmdOpen.PerformClick()
-                                                           End Sub, seen)
+        Using open = OnModal(seen, Sub(d)
+                                       Dim o = CType(d, frmKeHoachMonChiTietOpen)
+                                       o.luHocKyNamHoc.EditValue = "1;" & namHoc
+                                       o.cmdOpen.PerformClick()
+                                   End Sub)
             frm.barMo.PerformClick()
         End Using
         Return frm
@@ -69,7 +74,7 @@ Public Class PlanTests
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
             Using frm = OpenTermPlan(namHoc, seen), answer As New Dialogs("Yes")
-                Assert.Empty(seen)
+                Assert.Equal(1, seen.Count)
                 Dim view = frm.grvDanhSach
                 Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu")) = "KH-M1")
                 Assert.Equal("KH-LOP1", view.GetRowCellValue(h, "Ten_lop"))
@@ -98,11 +103,56 @@ Public Class PlanTests
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
             Using frm = OpenTermPlan(namHoc, seen)
-                Assert.Empty(seen)
+                Assert.Equal(1, seen.Count)
                 Assert.Equal(1, frm.grvDanhSach.RowCount)
                 Assert.Equal("Chưa có kế hoạch nào", frm.grvDanhSach.GetRowCellValue(0, "Ten_mon"))
             End Using
         Finally
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' The year plan: a symbol per class and week, chosen over the selected week cells, saved and printed per class.
+    <Fact>
+    Public Sub LapKeHoachNam_MarksSelectedWeeksOfAClass_SavesAndPrintsThem()
+        Const namHoc As String = "2094-2095"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'Ø', N'Thực tập thử')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'KHN-LOP1', 94, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is frmKeHoachNamOpen_New Then
+                                                 CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
+                                                 CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
+                                             ElseIf TypeOf d Is frmLapKeHoachNamAdd Then
+                                                 CType(d, frmLapKeHoachNamAdd).cmbNghi.SelectedValue = idKyHieu
+                                                 CType(d, frmLapKeHoachNamAdd).cmdSave.PerformClick()
+                                             End If
+                                         End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KHN-LOP1")
+                view.ClearSelection()
+                view.SelectCell(h, view.Columns("T." & plan(2)))
+                frm.cmdKeHoach.PerformClick()
+                frm.btnCapNhat.PerformClick()
+                Assert.Equal("Ø", view.GetRowCellValue(h, "T." & plan(2)))
+                view.SetRowCellValue(h, "Chon", True)
+                frm.btnInKeHoachTheoLop.PerformClick()
+                Dim texts = PreviewTexts()
+                Assert.Contains("KHN-LOP1", texts)
+                Assert.Contains("Ø", texts)
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Equal(idKyHieu, CInt(Connect.ExecuteScalar("SELECT ID_ky_hieu FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop & " AND ID_kh_tuan = " & plan(2))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
             DeleteTermPlan(namHoc)
         End Try
     End Sub
