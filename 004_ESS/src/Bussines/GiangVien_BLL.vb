@@ -73,6 +73,7 @@ Namespace ESS.Bussines
 
         Public Sub Delete_GiangVien(ID_cb As String)
             X("DELETE FROM PLAN_GiaoVienMonDay WHERE ID_cb = @c", P("@c", ID_cb))
+            X("DELETE FROM dmBoMonGiangVien WHERE ID_cb = @c", P("@c", ID_cb))
             X("DELETE FROM PLAN_GiaoVien WHERE ID_cb = @c", P("@c", ID_cb))
         End Sub
     End Class
@@ -92,9 +93,9 @@ Namespace ESS.Bussines
     End Class
 
     Public Class BoMonGiangVIen_BLL
-        ' Puts the lecturer in the department.
+        ' Puts the lecturer in the department (the link dmBoMonGiangVien that the lecturer list joins).
         Public Sub Insert_BoMonGiangVien(o As BoMonGiangVien)
-            X("UPDATE PLAN_GiaoVien SET ID_bm = @b WHERE ID_cb = @c", P("@b", o.ID_bm), P("@c", o.ID_cb))
+            X("INSERT INTO dmBoMonGiangVien (ID_bm, ID_cb) VALUES (@b, @c)", P("@b", o.ID_bm), P("@c", o.ID_cb))
         End Sub
     End Class
 

@@ -1,0 +1,58 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Lecturers and rooms: their list screens add, edit, delete and print them.
+<Collection("Program")>
+Public Class StaffRoomTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    Private Shared Sub Press(f As Form, text As String)
+        f.Controls.OfType(Of Button)().First(Function(b) b.Text = text).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub GiaoVienList_AddsEditsPrintsAndDeletesALecturer()
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn GV thử')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Dim name As String = "Nguyễn Văn Thử"
+            Using frm As New frmGiaoVienList(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmGiaoVien Then
+                                                           Dim boxes = d.Controls.OfType(Of TextBox)().ToList()
+                                                           boxes(0).Text = "GV-THU-1"
+                                                           boxes(1).Text = name
+                                                           CType(d, frmGiaoVien).cmbBoMon.SelectedValue = idBm
+                                                           Press(d, "Lưu")
+                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Yes") Then
+                                                           Press(d, "Yes")
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.btnThemGv.PerformClick()
+                Dim view = frm.grvDanhSachGiaoVien
+                Dim row = Function() Enumerable.Range(0, view.RowCount).Where(Function(i) CStr(view.GetRowCellValue(i, "Ma_cb")) = "GV-THU-1").ToList()
+                Assert.Equal(idBm, CInt(view.GetRowCellValue(row()(0), "ID_bm")))
+                view.FocusedRowHandle = row()(0)
+                name = "Nguyễn Văn Sửa"
+                frm.btnSuaGv.PerformClick()
+                Assert.Equal(name, view.GetRowCellValue(row()(0), "Ho_ten"))
+                frm.btnIn.PerformClick()
+                Assert.Contains(name, PlanTests.PreviewTexts())
+                view.FocusedRowHandle = row()(0)
+                frm.btnXoaGv.PerformClick()
+                Assert.Empty(row())
+            End Using
+            Assert.Equal(6, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_GiaoVien WHERE Ma_cb = N'GV-THU-1'")))
+        Finally
+            Connect.Execute("DELETE FROM dmBoMonGiangVien WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE Ma_cb = N'GV-THU-1'")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+        End Try
+    End Sub
+End Class
