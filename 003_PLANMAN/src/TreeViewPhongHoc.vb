@@ -267,9 +267,10 @@ Public Class TreeViewPhongHoc
             Thongbao(ex.ToString)
         End Try
     End Sub
-    ''' <summary>Selects the floor node of the given site, building and floor (AfterSelect then raises
-    ''' TreeNodeSelected_); False when the tree has no such floor.</summary>
+    ''' <summary>Reloads the rooms and selects the floor node of the given site, building and floor (AfterSelect then
+    ''' raises TreeNodeSelected_ with the floor's rooms as they are now); False when the tree has no such floor.</summary>
     Public Function SetNodeSelect(ByVal ID_co_so As Integer, ByVal ID_nha As Integer, ByVal ID_tang As Integer) As Boolean
+        HienThi_ESSTreeView()
         Dim tag As String = ID_co_so & "#" & ID_nha & "#" & ID_tang
         For Each nCoSo As TreeNode In trvPhong.Nodes
             For Each nNha As TreeNode In nCoSo.Nodes

@@ -55,4 +55,46 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub PhongHocDanhSach_AddsARoomOnTheChosenFloor_AndDeletesTheTickedOne()
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'PH-CS', N'Cơ sở phòng thử')")
+        Dim idNha = NewId("INSERT INTO dmToaNha (ID_co_so, Ma_nha, Ten_nha) VALUES (" & idCs & ", N'PH-N', N'Nhà thử')")
+        Dim idTang = NewId("INSERT INTO dmTang (Ma_tang, Ten_tang) VALUES (N'PH-T', N'Tầng thử')")
+        Connect.Execute("INSERT INTO dmPhongHoc (ID_co_so, ID_nha, ID_tang, So_phong, Suc_chua) VALUES (" & idCs & ", " & idNha & ", " & idTang & ", N'PH-101', 40)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhongHocDanhSach(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmPhongHoc Then
+                                                           d.Controls.OfType(Of TextBox)().First().Text = "PH-102"
+                                                           Press(d, "Lưu")
+                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Yes") Then
+                                                           Press(d, "Yes")
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                Dim tree = frm.TrvPhongHoc.trvPhong
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().SelectMany(Function(c) c.Nodes.Cast(Of TreeNode)()).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).
+                    Single(Function(t) CStr(t.Tag) = idCs & "#" & idNha & "#" & idTang)
+                Dim view = frm.grvDanhSach
+                Dim rooms = Function() Enumerable.Range(0, view.DataRowCount).Select(Function(i) CStr(view.GetRowCellValue(i, "So_phong"))).ToList()
+                Assert.Equal({"PH-101"}, rooms())
+                view.FocusedRowHandle = 0
+                frm.btnThemPhong.PerformClick()
+                Assert.Equal({"PH-101", "PH-102"}, rooms())
+                view.SetRowCellValue(1, "Chon", True)
+                frm.btnXoaPhong.PerformClick()
+                Assert.Equal({"PH-101"}, rooms())
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM dmPhongHoc WHERE So_phong = N'PH-102'")))
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmTang WHERE ID_TANG = " & idTang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & idNha)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+        End Try
+    End Sub
 End Class
