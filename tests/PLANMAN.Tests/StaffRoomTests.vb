@@ -97,4 +97,37 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
         End Try
     End Sub
+
+    ' A lecturer dropped on a subject plan of the chosen term is saved as the plan's lecturer.
+    <Fact>
+    Public Sub PhanGiaoVien_SavesTheLecturerGivenToASubjectPlan()
+        Const namHoc As String = "2096-2097"
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'PG-LOP1', 96, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'PG-M1', N'Môn phân giảng')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30)")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'PG-CB1', N'PG-CB1', N'Giảng viên phân', 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhanGiaoVien(), answer = PlanTests.OnModal(seen)
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                Dim fg = frm.fgLop
+                Dim r = Enumerable.Range(1, fg.Rows.Count - 1).Single(Function(i) CInt(fg(i, "ID_kh_mon")) = idKhMon)
+                fg(r, "ID_cb") = "PG-CB1"
+                fg(r, "Ho_ten") = "Giảng viên phân"
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: Đã lưu thành công !"}, seen)
+            Assert.Equal("PG-CB1", Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'PG-CB1'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
 End Class
