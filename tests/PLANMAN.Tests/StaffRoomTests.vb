@@ -130,4 +130,26 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
         End Try
     End Sub
+
+    ' Automatic theory-room assignment for a shift gives a class the largest free room that holds it; Save keeps it.
+    <Fact>
+    Public Sub PhanPhongHocLyThuyet_GivesEachClassOfTheShiftARoomThatHoldsIt()
+        Dim rooms = {NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'PL-NHO', 20)"), NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'PL-LON', 50)")}
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, Ra_truong) VALUES (N'PL-LOP1', 30, 1, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhanPhongHocLyThuyet(), answer = PlanTests.OnModal(seen)
+                frm.Show()
+                frm.cmbCa_hoc.SelectedIndex = 1
+                frm.cmdPhanphongTuDong.PerformClick()
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: Đã phân phòng tự động xong", "Thông báo: Đã lưu thành công "}, seen)
+            Assert.Equal(rooms(1), CInt(Connect.ExecuteScalar("SELECT ID_phong FROM STU_Lop WHERE ID_lop = " & idLop)))
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong IN (" & rooms(0) & ", " & rooms(1) & ")")
+        End Try
+    End Sub
 End Class

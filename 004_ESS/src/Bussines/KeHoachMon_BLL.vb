@@ -101,7 +101,7 @@ Namespace ESS.Bussines
             X("UPDATE PLAN_MonGiaoVien SET So_giao_vien = @n WHERE ID_mon = @m AND Hoc_ky = @hk AND Nam_hoc = @nh", P("@n", So_giao_vien), P("@m", ID_mon), P("@hk", mHoc_ky), P("@nh", mNam_hoc))
         End Sub
 
-        Private Const PlanRows As String = "SELECT km.ID_kh_mon, km.ID_lop, l.Ten_lop, l.Khoa_hoc, l.ID_he, l.ID_khoa, l.So_sv, l.Ca_hoc, km.ID_mon, m.Ten_mon, m.ID_bm, km.So_top, km.Ly_thuyet AS LT, " &
+        Private Const PlanRows As String = "SELECT km.ID_kh_mon, km.ID_lop, l.Ten_lop, l.Khoa_hoc, l.ID_he, l.ID_khoa, l.So_sv, CASE l.Ca_hoc WHEN 0 THEN 'S' WHEN 1 THEN 'C' WHEN 2 THEN 'T' END AS Ca_hoc, km.ID_mon, m.Ten_mon, m.ID_bm, km.So_top, km.Ly_thuyet AS LT, " &
             "km.Thuc_hanh AS TH, km.Bai_tap AS BT, km.Bai_tap_lon AS BTL, km.Thuc_tap, km.Tong_so_tiet AS So_tiet, ISNULL(km.ID_cb, '') AS ID_cb, gv.Ma_cb, gv.Ho_ten, ISNULL(km.ID_phong_hoc, 0) AS ID_phong_hoc, p.So_phong AS Ten_phong, p.Suc_chua " &
             "FROM PLAN_KeHoachMon km JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = km.ID_cb " &
             "LEFT JOIN dmPhongHoc p ON p.ID_phong = km.ID_phong_hoc WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh "
