@@ -216,9 +216,9 @@ Public Class frmLopList
                 dtview.RowFilter = "Ra_truong=0"
             End If
 
-            ' The "1=1" start lets each criterion be appended with " And". For example, ID_he 2
-            ' and Khoa_hoc 15 give "1=1 And ID_he=2 And Khoa_hoc=15".
-            Dim filter As String = "1=1"
+            ' Starting from the Ra_truong filter lets each criterion be appended with " And". For example, ID_he 2
+            ' and Khoa_hoc 15 give "Ra_truong=0 And ID_he=2 And Khoa_hoc=15".
+            Dim filter As String = dtview.RowFilter
             If ID_he > 0 Then filter &= " And ID_he=" & ID_he
             If ID_khoa > 0 Then filter &= " And ID_khoa=" & ID_khoa
             If Khoa_hoc > 0 Then filter &= " And Khoa_hoc=" & Khoa_hoc

@@ -2,7 +2,8 @@ Imports Xunit
 Imports ESSConnect
 Imports PLANMAN
 
-' Subjects: the subject dialog hands back what was typed in it, periods of each kind included.
+' Subjects and classes: the subject dialog hands back what was typed in it, periods of each kind included; the class
+' list deletes a class and sends the listed ones out of school.
 <Collection("Program")>
 Public Class SubjectTests
     <Fact>
@@ -33,4 +34,44 @@ Public Class SubjectTests
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub LopList_DeletesAClass_AndGraduatesTheListedOnes()
+        Dim idHe = CInt(Connect.ExecuteScalar("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ lớp thử') SELECT @@IDENTITY"))
+        Dim idCn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN lớp thử') SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, ID_khoa, Ra_truong, So_sv) VALUES (N'LL-A', " & idHe & ", 77, " & idCn & ", 0, 0, 0), (N'LL-B', " & idHe & ", 77, " & idCn & ", 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLopList(),
+                  answer = PlanTests.OnModal(seen, Sub(d) If d.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Yes") Then d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Yes").PerformClick())
+                frm.Show()
+                Dim tree = frm.TreeViewChuyenNganh.trvLop
+                tree.SelectedNode = FindNode(tree.Nodes, "LL-A").Parent
+                Dim listed = Function() CType(frm.grdViewLop.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Ten_lop"))).ToList()
+                Assert.Equal({"LL-A", "LL-B"}, listed())
+                frm.grdViewLop.CurrentCell = frm.grdViewLop.Rows(0).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                frm.cmdDelete.PerformClick()
+                Assert.Equal({"LL-B"}, listed())
+                frm.cmdOut.PerformClick()
+                Assert.Empty(listed())
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM STU_Lop WHERE Ten_lop IN (N'LL-A', N'LL-B')")))
+            Assert.True(CBool(Connect.ExecuteScalar("SELECT Ra_truong FROM STU_Lop WHERE Ten_lop = N'LL-B'")))
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE Ten_lop IN (N'LL-A', N'LL-B')")
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
+    Private Shared Function FindNode(nodes As TreeNodeCollection, text As String) As TreeNode
+        For Each n As TreeNode In nodes
+            If n.Text = text Then Return n
+            Dim found = FindNode(n.Nodes, text)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
 End Class
