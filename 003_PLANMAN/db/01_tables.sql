@@ -1264,9 +1264,12 @@ GO
 
 CREATE TABLE dbo.[PLAN_KeHoachThi_DotThi_Main] (
     [ID_dot_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Dot_thi] NVARCHAR(200),
+    [Dot_thi] INT,
     [Hoc_ky] INT,
-    [Nam_hoc] NVARCHAR(20)
+    [Nam_hoc] NVARCHAR(20),
+    [Mo_ta] NVARCHAR(500),
+    [Tu_ngay] DATETIME,
+    [Den_ngay] DATETIME
 )
 GO
 
@@ -1274,7 +1277,8 @@ CREATE TABLE dbo.[PLAN_KeHoachThi_DotThi_NhomThi] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_dot_thi] INT,
     [ID_mon] INT,
-    [ID_lop_tc] INT
+    [ID_lop_tc] INT,
+    [Nhom_thi_so] INT
 )
 GO
 

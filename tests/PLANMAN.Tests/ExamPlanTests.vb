@@ -1,0 +1,96 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Exam planning: exam rounds and their dates, credit classes assigned to a round, the planning screens.
+<Collection("Program")>
+Public Class ExamPlanTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    <Fact>
+    Public Sub DotThi_SavesARound_AndSavingAgainUpdatesIt()
+        Dim namHoc As String = (Date.Today.Year + 3) & "-" & (Date.Today.Year + 4)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_KeHoachThi_DotThi_ThoiGian()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.cmbNam_hoc.SelectedValue = Date.Today.Year + 3
+                frm.cmbDot_thi.Text = "7"
+                frm.dtpTu_ngay.Value = New Date(2030, 5, 4) : frm.dtpTu_ngay.Checked = True
+                frm.dtpDen_ngay.Value = New Date(2030, 5, 20) : frm.dtpDen_ngay.Checked = True
+                frm.txtMo_ta.Text = "Đợt thử"
+                frm.cmdThongKe.PerformClick()
+                frm.txtMo_ta.Text = "Đợt thử, sửa"
+                frm.cmdThongKe.PerformClick()
+                Dim shown = CType(frm.grdKeHoachThi.DataSource, DataView).ToTable().Select("Nam_hoc = '" & namHoc & "'")
+                Assert.Single(shown)
+                Assert.Equal("Đợt thử, sửa", shown(0)("Mo_ta"))
+            End Using
+            Dim dt = Connect.SelectTable("SELECT Dot_thi, Hoc_ky, Tu_ngay, Den_ngay FROM PLAN_KeHoachThi_DotThi_Main WHERE Nam_hoc = N'" & namHoc & "'")
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal(7, CInt(dt.Rows(0)("Dot_thi")))
+            Assert.Equal(2, CInt(dt.Rows(0)("Hoc_ky")))
+            Assert.Equal(New Date(2030, 5, 20), CDate(dt.Rows(0)("Den_ngay")))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachThi_DotThi_Main WHERE Nam_hoc = N'" & namHoc & "'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PhanLopTinChi_AssignsTheTickedClassesToTheRound()
+        Dim year As Integer = Date.Today.Year + 3
+        Dim namHoc As String = year & "-" & (year + 1)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'ET-M1', N'Môn thi thử')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & namHoc & "', 1)")
+        Dim idMonTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky) VALUES (" & idMon & ", " & ky & ")")
+        Dim idLop = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & idMonTc & ", N'ET-LOP1')")
+        Dim idDot = NewId("INSERT INTO PLAN_KeHoachThi_DotThi_Main (Dot_thi, Hoc_ky, Nam_hoc, Tu_ngay, Den_ngay) VALUES (3, 1, N'" & namHoc & "', '2030-01-05', '2030-01-19')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi(), answer As New TickAll()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = year
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbID_dot_thi.SelectedValue = idDot
+                Assert.Equal("(05/01/2030 - 19/01/2030)", frm.lblThoi_Gian_Thi.Text)
+                frm.cmdGanLopTinChi.PerformClick()
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.cmbHoc_ky.SelectedValue = 1
+                Dim shown = CType(frm.grdKeHoachThi.DataSource, DataView).ToTable()
+                Assert.Equal({"ET-M1"}, shown.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Ky_hieu"))).ToArray())
+            End Using
+            Assert.Equal(idLop, CInt(Connect.ExecuteScalar("SELECT ID_lop_tc FROM PLAN_KeHoachThi_DotThi_NhomThi WHERE ID_dot_thi = " & idDot & " AND ID_mon = " & idMon)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachThi_DotThi_NhomThi WHERE ID_dot_thi = " & idDot)
+            Connect.Execute("DELETE FROM PLAN_KeHoachThi_DotThi_Main WHERE ID_dot_thi = " & idDot)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & idMonTc)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+        End Try
+    End Sub
+
+    ''' <summary>Ticks every row of a modal dialog's grid and presses its first button.</summary>
+    Private Class TickAll
+        Implements IDisposable
+        Private ReadOnly mTimer As New Timer With {.Interval = 50}
+        Public Sub New()
+            AddHandler mTimer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                            Dim grid = f.Controls.OfType(Of DataGridView)().First()
+                                            For Each r As DataRow In CType(grid.DataSource, DataTable).Rows
+                                                r("Chon") = True
+                                            Next
+                                            f.Controls.OfType(Of Button)().First().PerformClick()
+                                        Next
+                                    End Sub
+            mTimer.Start()
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            mTimer.Dispose()
+        End Sub
+    End Class
+End Class
