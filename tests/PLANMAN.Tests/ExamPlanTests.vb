@@ -73,6 +73,30 @@ Public Class ExamPlanTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TongHop_OpensTheDetailedExamPlan()
+        Using frm As New lorlaVia_KeHoachThi_TongHop(), answer As New Dialogs()
+            frm.Show()
+            frm.cmdkeHoachThi_View.PerformClick()
+            Assert.Contains(answer.Seen, Function(s) s.StartsWith("lorlaVia_KeHoachThi:"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SapXepToChucThi_AcceptsOnlyANumberLength()
+        Using frm As New lorlaVia_SapXep_ToChucThi(), answer As New Dialogs()
+            frm.Show()
+            frm.txtDo_dai_SBD.Text = "0"
+            frm.cmdExit.PerformClick()
+            Assert.Contains(answer.Seen, Function(s) s.Contains("độ dài số báo danh"))
+            Assert.Null(frm.Tag)
+            frm.txtDo_dai_SBD.Text = "6"
+            frm.cmdExit.PerformClick()
+            Assert.Equal(1, frm.Tag)
+            Assert.False(frm.Visible)
+        End Using
+    End Sub
+
     ''' <summary>Ticks every row of a modal dialog's grid and presses its first button.</summary>
     Private Class TickAll
         Implements IDisposable
