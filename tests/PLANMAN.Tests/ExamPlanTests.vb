@@ -50,7 +50,7 @@ Public Class ExamPlanTests
         Dim idDot = NewId("INSERT INTO PLAN_KeHoachThi_DotThi_Main (Dot_thi, Hoc_ky, Nam_hoc, Tu_ngay, Den_ngay) VALUES (3, 1, N'" & namHoc & "', '2030-01-05', '2030-01-19')")
         Try
             Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi(), answer As New TickAll()
+            Using frm As New lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi(), answer As New ModalForms(AddressOf TickAll)
                 frm.Show()
                 frm.cmbNam_hoc.SelectedValue = year
                 frm.cmbHoc_ky.SelectedValue = 1
@@ -97,24 +97,54 @@ Public Class ExamPlanTests
         End Using
     End Sub
 
-    ''' <summary>Ticks every row of a modal dialog's grid and presses its first button.</summary>
-    Private Class TickAll
-        Implements IDisposable
-        Private ReadOnly mTimer As New Timer With {.Interval = 50}
-        Public Sub New()
-            AddHandler mTimer.Tick, Sub()
-                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                            Dim grid = f.Controls.OfType(Of DataGridView)().First()
-                                            For Each r As DataRow In CType(grid.DataSource, DataTable).Rows
-                                                r("Chon") = True
-                                            Next
-                                            f.Controls.OfType(Of Button)().First().PerformClick()
-                                        Next
-                                    End Sub
-            mTimer.Start()
-        End Sub
-        Public Sub Dispose() Implements IDisposable.Dispose
-            mTimer.Dispose()
-        End Sub
-    End Class
+    ''' <summary>Ticks every row of the class chooser's grid and presses its button.</summary>
+    Private Shared Sub TickAll(f As Form)
+        For Each r As DataRow In CType(f.Controls.OfType(Of DataGridView)().First().DataSource, DataTable).Rows
+            r("Chon") = True
+        Next
+        f.Controls.OfType(Of Button)().First().PerformClick()
+    End Sub
+End Class
+
+''' <summary>
+''' Acts on each modal form that opens during a test (the action gets the form, once), then closes it when
+''' still open; records each one's title and labels, and the texts of a report preview's pages.
+''' </summary>
+Friend Class ModalForms
+    Implements IDisposable
+    Public ReadOnly Seen As New List(Of String)
+    Public ReadOnly Texts As New List(Of String)
+    Private ReadOnly mTimer As New Timer With {.Interval = 50}
+    Private ReadOnly mDone As New HashSet(Of Form)
+    ''' <summary>The first exception of an action: thrown again by Dispose.</summary>
+    Private Failure As Exception
+
+    Public Sub New(Optional act As Action(Of Form) = Nothing)
+        AddHandler mTimer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso mDone.Add(x)).ToList()
+                                        Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                        If TypeOf f Is DevExpress.XtraReports.UI.ReportPreviewForm Then
+                                            Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
+                                            Texts.AddRange(report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(b) b.Text))
+                                            f.Close()
+                                        Else
+                                            ' Run outside the tick, so that this timer answers the forms the action opens.
+                                            f.BeginInvoke(Sub()
+                                                              Try
+                                                                  If act IsNot Nothing Then act(f)
+                                                              Catch ex As Exception
+                                                                  If Failure Is Nothing Then Failure = ex
+                                                              End Try
+                                                              If Not f.IsDisposed Then f.Close()
+                                                          End Sub)
+                                        End If
+                                    Next
+                                End Sub
+        mTimer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mTimer.Dispose()
+        If Failure IsNot Nothing Then Throw New Exception("In a modal form: " & Failure.Message, Failure)
+    End Sub
 End Class

@@ -98,9 +98,8 @@ Namespace ESS.Bussines
             Return Mon(ID_dt, "ISNULL(ct.Nhom_tu_chon_chung,0) = 0", Nhom)
         End Function
 
-        ' Removes the group and frees its subjects.
+        ' Removes the group's record (how many of its subjects are chosen); the subjects keep their group, as saving rewrites the record through it.
         Public Sub Xoa_ESSNhomTuChonChung(ID_dt As Integer, Nhom As Integer)
-            X("UPDATE PLAN_ChuongTrinhDaoTaoChiTiet SET Nhom_tu_chon_chung = 0 WHERE ID_dt = @d AND Nhom_tu_chon_chung = @n", P("@d", ID_dt), P("@n", Nhom))
             X("DELETE FROM PLAN_ChuongTrinhDaoTaoNhomTuChonChung WHERE ID_dt = @d AND Nhom_tu_chon_chung = @n", P("@d", ID_dt), P("@n", Nhom))
         End Sub
 
