@@ -107,4 +107,96 @@ Public Class CurriculumFrameTests
             RemoveCurriculum(idDt)
         End Try
     End Sub
+
+    ''' <summary>Presses the button of a grid row's button cell, as a click on it does.</summary>
+    Private Shared Sub PressCell(view As DevExpress.XtraGrid.Views.Grid.GridView, handle As Integer, column As DevExpress.XtraGrid.Columns.GridColumn)
+        view.FocusedRowHandle = handle
+        view.FocusedColumn = column
+        view.ShowEditor()
+        view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+    End Sub
+
+    Private Shared Function RowOf(view As DevExpress.XtraGrid.Views.Grid.GridView, field As String, value As String) As Integer
+        Return Enumerable.Range(0, view.RowCount).Where(Function(h) Convert.ToString(view.GetRowCellValue(h, field)) = value).DefaultIfEmpty(-1).First()
+    End Function
+
+    <Fact>
+    Public Sub MonTuongDuong_AddsEditsAndDeletesAnEquivalence()
+        Dim m1 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TD-M1', N'Môn cũ', 3)")
+        Dim m2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TD-M2', N'Môn mới', 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_MonTuongDuong_DanhSach()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                Using m As New ModalForms(Sub(f)
+                                              Dim item = TryCast(f, lorlaVia_MonTuongDuong_Item)
+                                              If item Is Nothing Then Return
+                                              item.luID_mon1.EditValue = m1
+                                              item.luID_mon_tuong_duong1.EditValue = m2
+                                              item.btnLuu.PerformClick()
+                                          End Sub)
+                    PressCell(view, 0, frm.GridColumn9)
+                    Assert.Contains(m.Seen, Function(s) s.Contains("Thành công"))
+                End Using
+                Dim h = RowOf(view, "Ky_hieu1", "TD-M1")
+                Assert.Equal("TD-M2", view.GetRowCellValue(h, "Ky_hieu3"))
+                Assert.Equal(2.0, CDbl(view.GetRowCellValue(h, "So_tin_chi_tuong_duong1")))
+                Using m As New ModalForms(Sub(f)
+                                              Dim item = TryCast(f, lorlaVia_MonTuongDuong_Item)
+                                              If item Is Nothing Then Return
+                                              item.nrTy_le_tuong_duong1.Value = 40
+                                              item.btnLuu.PerformClick()
+                                          End Sub)
+                    PressCell(view, h, frm.GridColumn10)
+                End Using
+                h = RowOf(view, "Ky_hieu1", "TD-M1")
+                Assert.Equal(40.0, CDbl(view.GetRowCellValue(h, "Ty_le_tuong_duong1")))
+                Using m As New ModalForms(Nothing, "Yes")
+                    PressCell(view, h, frm.GridColumn11)
+                End Using
+                Assert.Equal(-1, RowOf(view, "Ky_hieu1", "TD-M1"))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM dmMonHocTuongDuong WHERE ID_mon1 = " & m1)))
+        Finally
+            Connect.Execute("DELETE FROM dmMonHocTuongDuong WHERE ID_mon1 = " & m1)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & m1 & ", " & m2 & ")")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MonChaCon_AChildDroppedOnItsParent_IsListedWithItsShare_AndDeleted()
+        Dim cha = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'CC-CHA', N'Môn cha', 4)")
+        Dim con = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'CC-CON', N'Môn con', 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_MonChaCon_DanhSach()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                Using m As New ModalForms(Sub(f)
+                                              Dim item = TryCast(f, lorlaVia_MonChaCon_Item)
+                                              If item Is Nothing Then Return
+                                              item.luID_mon_cha.EditValue = cha
+                                              Dim row = item.grvDanhSachMon.GetDataRow(RowOf(item.grvDanhSachMon, "Ky_hieu", "CC-CON"))
+                                              GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(item.grcDanhSach,
+                                                  {New DragEventArgs(New DataObject(row), 0, 10, 10, DragDropEffects.Move, DragDropEffects.Move)})
+                                              item.grvDanhSach.SetRowCellValue(RowOf(item.grvDanhSach, "Ky_hieu_mon_con", "CC-CON"), "Ty_le", 50)
+                                          End Sub)
+                    PressCell(view, 0, frm.GridColumn6)
+                End Using
+                Dim h = RowOf(view, "Ky_hieu_mon_con", "CC-CON")
+                Assert.Equal("CC-CHA", view.GetRowCellValue(h, "Ky_hieu_mon_cha"))
+                Assert.Equal(50.0, CDbl(view.GetRowCellValue(h, "Ty_le")))
+                Assert.Equal(4.0, CDbl(view.GetRowCellValue(h, "So_tin_chi_mon_cha")))
+                Using m As New ModalForms(Nothing, "Yes")
+                    PressCell(view, h, frm.GridColumn7)
+                End Using
+                Assert.Equal(-1, RowOf(view, "Ky_hieu_mon_con", "CC-CON"))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_MonChaCon WHERE ID_mon_cha = " & cha)))
+        Finally
+            Connect.Execute("DELETE FROM MARK_MonChaCon WHERE ID_mon_cha = " & cha)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & cha & ", " & con & ")")
+        End Try
+    End Sub
 End Class

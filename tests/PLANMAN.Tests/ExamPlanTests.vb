@@ -107,8 +107,8 @@ Public Class ExamPlanTests
 End Class
 
 ''' <summary>
-''' Acts on each modal form that opens during a test (the action gets the form, once), then closes it when
-''' still open; records each one's title and labels, and the texts of a report preview's pages.
+''' Acts on each modal form that opens during a test (the action gets the form, once), then presses its button
+''' of the given text, or closes it when still open; records each one's title and labels, and the texts of a report preview's pages.
 ''' </summary>
 Friend Class ModalForms
     Implements IDisposable
@@ -119,7 +119,7 @@ Friend Class ModalForms
     ''' <summary>The first exception of an action: thrown again by Dispose.</summary>
     Private Failure As Exception
 
-    Public Sub New(Optional act As Action(Of Form) = Nothing)
+    Public Sub New(Optional act As Action(Of Form) = Nothing, Optional button As String = "")
         AddHandler mTimer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso mDone.Add(x)).ToList()
                                         Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
@@ -135,7 +135,8 @@ Friend Class ModalForms
                                                               Catch ex As Exception
                                                                   If Failure Is Nothing Then Failure = ex
                                                               End Try
-                                                              If Not f.IsDisposed Then f.Close()
+                                                              Dim b = If(f.IsDisposed OrElse button = "", Nothing, f.Controls.OfType(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = button))
+                                                              If b IsNot Nothing Then b.PerformClick() Else If Not f.IsDisposed Then f.Close()
                                                           End Sub)
                                         End If
                                     Next
