@@ -199,4 +199,45 @@ Public Class CurriculumFrameTests
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & cha & ", " & con & ")")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub KiemTraRangBuocMon_FindsASubjectInTheStudentsCurriculumOrAsAnEquivalent()
+        Dim idSv As String = "00000000-0000-0000-0000-0000000000f1"
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (0)")
+        Dim m1 = Subject(idDt, "RB-M1", 1, 0)
+        Dim m2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'RB-M2', N'Môn tương đương')")
+        Dim m3 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'RB-M3', N'Môn ngoài')")
+        Connect.Execute("INSERT INTO dmMonHocTuongDuong (ID_mon1, ID_mon_tuong_duong1) VALUES (" & m1 & ", " & m2 & ")")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, Khoa_hoc) VALUES (N'RB-LOP', " & idDt & ", 47)")
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & idSv & "', N'RB-SV1', N'Sinh viên thử')")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & idSv & "', " & idLop & ", 0)")
+        Dim enter = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_KiemTraRangBuocMon(), answer As New Dialogs()
+                frm.Show()
+                frm.txtMa_sv.Text = "RB-SV1"
+                enter.Invoke(frm.txtMa_sv, {New KeyEventArgs(Keys.Enter)})
+                Assert.StartsWith("Sinh viên thử - RB-LOP", frm.lbThongTinSinhVien.Text)
+                frm.txtKy_hieu.Text = "RB-M2"
+                enter.Invoke(frm.txtKy_hieu, {New KeyEventArgs(Keys.Enter)})
+                frm.btnKiemTra.PerformClick()
+                Assert.Contains("Phạm vi môn học: Hợp lệ", frm.lstThongTin.Items.Cast(Of String)())
+                Dim view = frm.grvDanhSach
+                Assert.Equal({"RB-M1", "RB-M2"}, Enumerable.Range(0, view.RowCount).Select(Function(h) CStr(view.GetRowCellValue(h, "Ky_hieu"))).OrderBy(Function(x) x).ToArray())
+                frm.txtKy_hieu.Text = "RB-M3"
+                enter.Invoke(frm.txtKy_hieu, {New KeyEventArgs(Keys.Enter)})
+                frm.btnKiemTra.PerformClick()
+                Assert.Contains("Phạm vi môn học: Không tìm thấy", frm.lstThongTin.Items.Cast(Of String)())
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'" & idSv & "'")
+            Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'" & idSv & "'")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmMonHocTuongDuong WHERE ID_mon1 = " & m1)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & m2 & ", " & m3 & ")")
+            RemoveCurriculum(idDt)
+        End Try
+    End Sub
 End Class
