@@ -1,0 +1,61 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The busy-time catalogues: the weeks of the chosen term, and a lecturer's busy periods added, edited and deleted
+' (the class, room and day screens save theirs the same way).
+<Collection("Program")>
+Public Class BusyTimeTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    <Fact>
+    Public Sub GiaoVienBan_AddsEditsAndDeletesALecturersBusyPeriod()
+        Dim year As Integer = Date.Today.Year + 3
+        Dim namHoc As String = year & "-" & (year + 1)
+        Dim idCb As String = "00000000-0000-0000-0000-0000000000b1"
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & namHoc & "', 1, 2)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '2030-09-02', '2030-09-08'), (" &
+                        idKh & ", 2, '2030-09-09', '2030-09-15'), (" & idKh & ", 3, '2030-09-16', '2030-09-22')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & idCb & "', N'GV-BAN', N'Giảng viên bận', 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_QuanLyGiaoVienBan(), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = year
+                frm.cmbHoc_ky.SelectedValue = 1
+                Assert.Equal({1, 2}, CType(frm.cmbTuan_thu.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Tuan_thu"))).ToArray())
+                frm.cmdAdd.PerformClick()
+                frm.cmbTuan_thu.SelectedValue = 2
+                Assert.Equal(New Date(2030, 9, 9), frm.dtpNgay.MinDate)
+                frm.cmbID_cb.SelectedValue = idCb
+                frm.dtpNgay.Value = New Date(2030, 9, 11)
+                frm.txtNoi_dung.Text = "Họp"
+                frm.txtTu_tiet.Value = 1
+                frm.txtDen_tiet.Value = 3
+                frm.cmdSave.PerformClick()
+                Dim view = frm.grvDanhSach
+                Assert.Equal(1, view.RowCount)
+                Assert.Equal("Giảng viên bận", view.GetRowCellValue(0, "Ho_ten"))
+                view.FocusedRowHandle = 0
+                frm.cmdEdit.PerformClick()
+                frm.txtNoi_dung.Text = "Họp khoa"
+                frm.cmdSave.PerformClick()
+                Dim row = Connect.SelectTable("SELECT Tuan_thu, Ngay, Noi_dung, Tu_tiet, Den_tiet FROM PLAN_SuKienKhacGiaoVienTinChi_TC WHERE ID_cb = N'" & idCb & "' AND ID_kh = " & idKh).Rows(0)
+                Assert.Equal({"2", "11/09/2030", "Họp khoa", "1", "3"}, {CStr(row(0)), CDate(row(1)).ToString("dd/MM/yyyy"), CStr(row(2)), CStr(row(3)), CStr(row(4))})
+                frm.cmdDelete.PerformClick()
+                Assert.Equal(0, view.RowCount)
+                Assert.Contains(answer.Seen, Function(s) s.Contains("xóa thành công"))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SuKienKhacGiaoVienTinChi_TC WHERE ID_cb = N'" & idCb & "'")))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SuKienKhacGiaoVienTinChi_TC WHERE ID_cb = N'" & idCb & "'")
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & idCb & "'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & idKh)
+            Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & namHoc & "'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+End Class
