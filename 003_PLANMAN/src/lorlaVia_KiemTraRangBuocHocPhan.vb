@@ -84,7 +84,7 @@ Public Class lorlaVia_KiemTraRangBuocHocPhan
             Dim sinhvien As DanhSachSinhVien_BLL
             ' Tạo cấu trúc lưu trữ 
             dt.Columns.Add("Chon", GetType(Boolean))
-            dt.Columns.Add("ID_sv", GetType(Integer))
+            dt.Columns.Add("ID_sv", GetType(String))
             dt.Columns.Add("Ma_sv", GetType(String))
             dt.Columns.Add("Ho_ten", GetType(String))
             dt.Columns.Add("Ngay_sinh", GetType(DateTime))

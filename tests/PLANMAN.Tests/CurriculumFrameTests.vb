@@ -240,4 +240,61 @@ Public Class CurriculumFrameTests
             RemoveCurriculum(idDt)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub KiemTraRangBuocHocPhan_ListsARegistrationWithoutItsCoRequisite_AndCancelsIt()
+        Dim idSv As String = "00000000-0000-0000-0000-0000000000f2"
+        Dim namHoc As String = (Date.Today.Year + 2) & "-" & (Date.Today.Year + 3)
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ RB')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN RB')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (" & idHe & ")")
+        Dim m1 = Subject(idDt, "HP-M1", 1, 0)
+        Dim m2 = Subject(idDt, "HP-M2", 1, 0)
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoRangBuoc (ID_dt, ID_mon, ID_mon_rb, Loai_rang_buoc) VALUES (" & idDt & ", " & m2 & ", " & m1 & ", 3)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, ID_khoa, ID_dt, Nien_khoa, Ra_truong) VALUES (N'HP-K1', " & idHe & ", 1, " & idCn & ", 0, " & idDt & ", N'2024-2028', 0)")
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & idSv & "', N'HP-SV1', N'Sinh viên ràng buộc')")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & idSv & "', " & idLop & ", 0)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & namHoc & "', 1)")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & m2 & ", " & ky & ", 3)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & monTc & ", N'HP-M2-01')")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (N'" & idSv & "', " & lopTc & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_KiemTraRangBuocHocPhan(), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.trvLop.trvLop.SelectedNode = FindNode(frm.trvLop.trvLop.Nodes, "HP-K1")
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbNam_hoc.SelectedValue = namHoc
+                frm.cmdThongKe.PerformClick()
+                Assert.Contains(answer.Seen, Function(x) x.Contains("Đã kiểm tra xong"))
+                Dim rows = CType(frm.grdLopTinChi.DataSource, DataView)
+                Assert.Equal(1, rows.Count)
+                Assert.Equal({"HP-SV1", "HP-M2", "Môn HP-M1"}, {rows(0)("Ma_sv"), rows(0)("Ky_hieu"), rows(0)("Ly_do")})
+                frm.chkAll.Checked = True
+                frm.cmdHuyDangKy.PerformClick()
+            End Using
+            Assert.True(CBool(Connect.ExecuteScalar("SELECT Huy_dang_ky FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & idSv & "'")))
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & idSv & "'")
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'" & idSv & "'")
+            Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'" & idSv & "'")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoRangBuoc WHERE ID_dt = " & idDt)
+            RemoveCurriculum(idDt)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
+    Private Shared Function FindNode(nodes As TreeNodeCollection, text As String) As TreeNode
+        For Each n As TreeNode In nodes
+            If n.Text = text Then Return n
+            Dim found = FindNode(n.Nodes, text)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
 End Class

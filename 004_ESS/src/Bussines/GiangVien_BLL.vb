@@ -155,7 +155,7 @@ Namespace ESS.Bussines
 
         Public Function Danh_sach_sinh_vien() As DataTable
             Dim ps As New List(Of SqlParameter)
-            Return Q("SELECT ds.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, hs.ID_gioi_tinh, ds.ID_lop, l.Ten_lop, l.ID_he, l.ID_khoa, l.Khoa_hoc, l.ID_chuyen_nganh, ds.ID_dt_sv, ds.Trang_thai " &
+            Return Q("SELECT ds.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, hs.ID_gioi_tinh, ds.ID_lop, l.Ten_lop, l.ID_he, l.ID_khoa, l.Khoa_hoc, l.ID_chuyen_nganh, ds.ID_dt_sv, ISNULL(ds.ID_dt_sv, l.ID_dt) AS ID_dt, ds.Trang_thai " &
                      "FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop l ON l.ID_lop = ds.ID_lop " &
                      "WHERE ds.Trang_thai = 0 AND ds.ID_lop IN (" & InList("lop", mID_lops, ps) & ") ORDER BY l.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
