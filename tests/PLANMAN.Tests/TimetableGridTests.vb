@@ -75,21 +75,27 @@ Public Class TimetableGridTests
             DropPlan(ids)
         End Try
     End Sub
+    ' The page texts of a report: of the preview window a print button left open (which is closed), or of a modal one.
+    Friend Shared Function ReportTexts(Optional f As Form = Nothing) As List(Of String)
+        f = If(f, Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last())
+        Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
+        If Not f.Modal Then f.Close()
+        Return report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(x) x.Text).ToList()
+    End Function
+
     ' Answers the modal dialogs that open while a test presses buttons: pick(form) fills and confirms the one it knows (True);
     ' a report preview gives its page texts to Texts; the rest are closed.
     Friend Class Modals
         Implements IDisposable
-        Public ReadOnly Texts As New List(Of String)
+        Public ReadOnly Texts As New List(Of String), Seen As New List(Of String)
         Private ReadOnly mTimer As New Timer With {.Interval = 50}
         Private ReadOnly mDone As New HashSet(Of Form)
 
         Public Sub New(Optional pick As Func(Of Form, Boolean) = Nothing)
             AddHandler mTimer.Tick, Sub()
                                         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso mDone.Add(x)).ToList()
-                                            If TypeOf f Is DevExpress.XtraReports.UI.ReportPreviewForm Then
-                                                Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
-                                                Texts.AddRange(report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(x) x.Text))
-                                            End If
+                                            Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                            If TypeOf f Is DevExpress.XtraReports.UI.ReportPreviewForm Then Texts.AddRange(ReportTexts(f))
                                             f.BeginInvoke(New MethodInvoker(Sub()
                                                                                 If pick Is Nothing OrElse Not pick(f) Then f.Close()
                                                                             End Sub))

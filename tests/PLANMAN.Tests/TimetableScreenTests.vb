@@ -50,6 +50,12 @@ Public Class TimetableScreenTests
                 Assert.Equal(DBNull.Value, v.GetRowCellValue(h, "Thu_0"))
                 Assert.Equal("TKB-L1", v.GetRowCellValue(h, "Ten_lop"))
                 Assert.Equal("Đã xếp 1/1", frm.lbSoSukien.Text)
+                frm.printToanTruong.PerformClick()
+                Dim texts = TimetableGridTests.ReportTexts()
+                Assert.Contains("THỜI KHÓA BIỂU TOÀN TRƯỜNG HỌC KỲ 01 NĂM HỌC 2030-2031", texts)
+                Assert.Equal({"Môn tín chỉ TKB", "TKB-TC", "TKB-TC.1"}, texts.SkipWhile(Function(t) t <> "Môn tín chỉ TKB").Where(Function(t) t <> "").Take(3))
+                Assert.Contains("Thứ 3, tiết 1-3", texts)
+                Assert.Contains("P-TKB", texts)
             End Using
         Finally
             DropCreditClass(tc)
