@@ -62,4 +62,38 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    <Fact>
+    Public Sub XemThoiKhoaBieuTheoSinhVien_ListsTheStudentsSessionsWithTheirPeriodsAndWeeks()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Const sv As String = "00000000-0000-0000-0000-00000000b001"
+        Dim cn = Ins("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành TKB')")
+        Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & sv & "', N'SV-TKB', N'Sinh viên TKB')")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & ids(4) & ", 0)")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'" & sv & "', " & tc(3) & ", 1, 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXemThoiKhoaBieuTheoSinhVien(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = "2030-2031"
+                frm.cmbHocKy.SelectedValue = 1
+                frm.cmbDot.SelectedValue = 1
+                frm.txtMa_sv.Text = "SV-TKB"
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.txtMa_sv, {New KeyPressEventArgs(ChrW(13))})
+                Assert.Equal("Sinh viên TKB - Lớp: TKB-L1 - CN: Chuyên ngành TKB", frm.lbThongTin.Text)
+                Dim v = frm.BandedGridView1
+                Assert.Equal(1, v.DataRowCount)
+                Assert.Equal({"TKB-TC", "TKB-TC.1", "3", "1", "3", "P-TKB", "12"}, {"Ky_hieu", "Ten_lop_hp", "Thu", "Tiet", "So_tiet", "So_phong", "Tuans"}.Select(Function(c) CStr(v.GetRowCellValue(0, c))))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & sv & "'")
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'" & sv & "'")
+            Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'" & sv & "'")
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
