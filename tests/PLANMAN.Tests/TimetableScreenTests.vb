@@ -96,4 +96,25 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    <Fact>
+    Public Sub XepThoiKhoaBieuDonGian_ListsTheLevelsCreditClassesWithTheirPeriodsAndRoomsByDay()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXepThoiKhoaBieu_DonGian(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.luDot.EditValue = tc(0)
+                frm.luID_he.EditValue = ids(3)
+                Dim v = frm.bgrvDanhSach
+                Assert.Equal(1, v.DataRowCount)
+                Assert.Equal({"TKB-TC", "TKB-TC.1", "1-3,P-TKB", ""}, {"Ky_hieu", "Ten_lop_tc", "Thu_1", "Thu_2"}.Select(Function(c) v.GetRowCellValue(0, c).ToString()))
+                Assert.Equal(New Date(2030, 9, 4), v.GetRowCellValue(0, "Tu_ngay"))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class

@@ -118,8 +118,28 @@ Namespace ESS.Bussines
             Return dt
         End Function
 
+        ' The credit classes of the scope, one row each as the simple timetable edits them: the class's fields, the dates of its
+        ' sessions and one column Thu_0..Thu_6 per day holding its sessions then as "from-to,room", joined by ";".
         Public Function LoadThoiKhoaBieu_TheoPhamVi() As DataTable
-            Return Lich(Function(s) True)
+            Dim dt As DataTable = Q("SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.STT_lop, l.Ten_lop_hp AS Ten_lop_tc, l.So_sv_max, l.Ghi_chu, l.ID_cb, l.Hoc_ky_vao_diem, l.Nam_hoc_vao_diem, " &
+                "l.isHien_thi_tren_cong, l.ID_dts, l.ID_lops, dm.Ky_hieu, dm.Ten_mon, dm.Ten_viet_tat, m.So_tin_chi, dm.ID_bm, " &
+                "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so " &
+                "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop",
+                P("@k", mKy_dang_ky))
+            dt.Columns.Add("Tu_ngay", GetType(Date)) : dt.Columns.Add("Den_ngay", GetType(Date))
+            For d As Integer = 0 To 6 : dt.Columns.Add("Thu_" & d, GetType(String)) : Next
+            Dim scope As New HashSet(Of Integer)(bllLopTinChi.GetListLopTinChi.Select(Function(x) x.ID_lop_tc))
+            For Each r As DataRow In dt.Select()
+                Dim id As Integer = N(r("ID_lop_tc"))
+                If Not scope.Contains(id) Then r.Delete() : Continue For
+                Dim sks = listSuKien.Where(Function(x) x.ID_lop_tc = id AndAlso x.Tu_ngay > Date.MinValue).ToList
+                If sks.Count > 0 Then r("Tu_ngay") = sks.Min(Function(x) x.Tu_ngay) : r("Den_ngay") = sks.Max(Function(x) x.Den_ngay)
+                For Each g In listSuKien.Where(Function(x) x.ID_lop_tc = id AndAlso x.isXep AndAlso x.Thu <= 6).OrderBy(Function(x) x.Tiet).GroupBy(Function(x) x.Thu)
+                    r("Thu_" & g.Key) = String.Join(";", g.Select(Function(x) (x.Tiet + 1) & "-" & (x.Tiet + x.So_tiet) & If(x.So_phong = "", "", "," & x.So_phong)))
+                Next
+            Next
+            dt.AcceptChanges()
+            Return dt
         End Function
 
         ' The credit classes open to the administrative classes (comma list; "0" = all), by subject, one row each: its lecturers,
