@@ -117,4 +117,27 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    <Fact>
+    Public Sub MoLopVaPhanPhong_ListsThePeriodsCreditClasses()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmMoLopVaPhanPhong(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                Application.DoEvents()
+                frm.cmbNamHoc.SelectedValue = 2030
+                frm.cmbHocKy.SelectedValue = 1
+                frm.luDot.EditValue = tc(0)
+                frm.btnReload.PerformClick()
+                Dim v = frm.bgrvDanhSach
+                Dim h = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
+                Assert.Equal({"TKB-TC", "Môn tín chỉ TKB", "TKB-TC.1", "P-TKB", "1", "2"}, {"Ky_hieu", "Ten_mon", "Ten_lop_tc", "Ten_phong", "Tu_tuan", "Den_tuan"}.Select(Function(c) v.GetRowCellValue(h, c).ToString()))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
