@@ -134,6 +134,12 @@ Public Class TimetableScreenTests
                 Dim h = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
                 Assert.Equal({"TKB-TC", "Môn tín chỉ TKB", "TKB-TC.1", "P-TKB", "1", "2"}, {"Ky_hieu", "Ten_mon", "Ten_lop_tc", "Ten_phong", "Tu_tuan", "Den_tuan"}.Select(Function(c) v.GetRowCellValue(h, c).ToString()))
                 Assert.Empty(answer.Seen)
+                v.SetRowCellValue(h, "Chon", True)
+                frm.btnThoiKhoaBieuLopTinChi.PerformClick()
+                Dim texts = TimetableGridTests.ReportTexts()
+                Assert.Contains("TKB-TC.1", texts)
+                Assert.Contains("Thứ 3(T1-3)", texts)
+                Assert.Contains("P-TKB", texts)
             End Using
         Finally
             DropCreditClass(tc)

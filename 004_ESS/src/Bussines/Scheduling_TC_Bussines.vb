@@ -93,7 +93,7 @@ Namespace ESS.Bussines
             ds_sukiens.Items.Clear() : ds_sukiens.Rows.Clear()
             Dim dt As DataTable = Q("SELECT s.ID, s.ID_lop_tc, l.ID_mon_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, l.So_sv_max, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, " &
                 "s.Thu, s.Tiet, s.So_tiet, s.Ca_hoc, s.ID_phong, p.So_phong, s.ID_cb, gv.Ho_ten, s.Tu_ngay, s.Den_ngay, s.Tu_tuan, s.Den_tuan, s.Loai_tiet, s.Da_xep_lich, " &
-                "l.Ten_lop_hp AS Ten_lop_tc, p.So_phong AS Ten_phong, m.Ky_hieu_lop_tc, " &
+                "l.Ten_lop_hp AS Ten_lop_tc, p.So_phong AS Ten_phong, m.Ky_hieu_lop_tc, CAST(0 AS BIT) AS Chon, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so " &
                 "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                 "LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop, s.ID",
