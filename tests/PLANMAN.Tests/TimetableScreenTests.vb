@@ -146,4 +146,41 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    <Fact>
+    Public Sub XemLichGiangTuanThu_ListsTheTeachingUnitsOfTheDayInTheWeeks_InTheirSessionsRoom()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Const gv As String = "00000000-0000-0000-0000-00000000b0c1"
+        Dim sk = CInt(Connect.ExecuteScalar("SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3)))
+        Dim bai = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai (ID_lop_tc, Ten_bai) VALUES (" & tc(3) & ", N'Bài mở đầu')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'GV-TKB', N'Giảng viên TKB', 1)")
+        For w As Integer = 1 To 2
+            Connect.Execute("INSERT INTO PLAN_SuKienTinChi_TC_KhauBai (ID_su_kien, Tuan_thu, ID_cb, ID_khau_bai, So_tiet_lt, So_tiet_th, ID_phong_lich_giang) VALUES (" & sk & ", " & w & ", N'" & gv & "', " & bai & ", 3, 0, 0)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_Xem_LichGiang_TuanThu(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = 2030
+                frm.cmbTu_tuan.SelectedValue = ids(1)
+                frm.cmbDen_tuan.SelectedValue = ids(2)
+                frm.cmbThu.SelectedIndex = 1
+                frm.btnLoad_data.PerformClick()
+                Dim g = frm.grdDanhSachLop
+                Assert.Equal(2, g.Rows.Count)
+                For i As Integer = 0 To 1
+                    Assert.Equal({"TKB-TC.1", "Giảng viên TKB", CStr(i + 1), "3", "1", "3", "P-TKB", "Bài mở đầu"}, {frm.Ten_lop_hp, frm.Ho_ten1, frm.colTu_tuan, frm.colThu, frm.Tu_tiet, frm.So_tiet, frm.So_phong, frm.Ten_bai}.Select(Function(c) CStr(g.Rows(i).Cells(c.Index).Value)))
+                Next
+                frm.cmbThu.SelectedIndex = 2
+                frm.btnLoad_data.PerformClick()
+                Assert.Equal(0, frm.grdDanhSachLop.Rows.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SuKienTinChi_TC_KhauBai WHERE ID_su_kien = " & sk)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai WHERE ID = " & bai)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class

@@ -83,10 +83,19 @@ Namespace ESS.Bussines
                 "WHERE s.Thu >= 0 AND ISNULL(l.Huy_lop,0) = 0 AND " & where & " ORDER BY s.Thu, s.Tiet, gv.Ho_ten", ps)
         End Function
 
-        ' Teaching sessions of a school year on a day (Thu as 2..8; 0 = all) in weeks Tu_tuan..Den_tuan, for a faculty (0 = all).
+        ' The teaching units (PLAN_SuKienTinChi_TC_KhauBai: one per session and week) of a school year on a day (Thu as 2..8; 0 = all)
+        ' in weeks Tu_tuan..Den_tuan, for a faculty (0 = all): their week, lecturers, lesson, periods and room, with the session's day and periods.
         Public Function HienThi_LichGiang_TuTuanDenTuan(Nam_hoc As String, Thu As Object, Tu_tuan As Object, Den_tuan As Object, ID_khoa As Object) As DataTable
-            Return LichGiang("k.Nam_hoc = @nh AND (@thu = 0 OR s.Thu = @thu - 2) AND s.Tu_tuan <= @den AND s.Den_tuan >= @tu AND (@k = 0 OR bm.ID_khoa = @k)",
-                             P("@nh", If(Nam_hoc, "")), P("@thu", N(Thu)), P("@tu", N(Tu_tuan)), P("@den", If(N(Den_tuan) = 0, 99, N(Den_tuan))), P("@k", N(ID_khoa)))
+            Return Q("SELECT kb.ID, kh.Ten_khoa, dm.Ten_mon, l.Ten_lop_hp, g1.Ho_ten AS Ho_ten1, g2.Ho_ten AS Ho_ten2, g3.Ho_ten AS Ho_ten3, kb.Tuan_thu, s.Thu + 2 AS Thu, s.Tiet + 1 AS Tu_tiet, " &
+                "ISNULL(kb.So_tiet_lt,0) + ISNULL(kb.So_tiet_th,0) AS So_tiet, p.So_phong, b.Ten_bai, ht.Ten_hinh_thuc AS Hinh_thuc, bm.ID_khoa " &
+                "FROM PLAN_SuKienTinChi_TC_KhauBai kb JOIN PLAN_SukiensTinChi_TC s ON s.ID = kb.ID_su_kien JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc " &
+                "JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+                "LEFT JOIN dmBoMon bm ON bm.ID_bm = dm.ID_bm LEFT JOIN STU_Khoa kh ON kh.ID_khoa = bm.ID_khoa LEFT JOIN dmPhongHoc p ON p.ID_phong = kb.ID_phong_lich_giang " &
+                "LEFT JOIN PLAN_GiaoVien g1 ON g1.ID_cb = kb.ID_cb LEFT JOIN PLAN_GiaoVien g2 ON g2.ID_cb = kb.ID_cb_2 LEFT JOIN PLAN_GiaoVien g3 ON g3.ID_cb = kb.ID_cb_3 " &
+                "LEFT JOIN PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai b ON b.ID = kb.ID_khau_bai LEFT JOIN dmHinhThucHoc ht ON ht.ID_hinh_thuc = s.ID_hinh_thuc_giang " &
+                "WHERE s.Thu >= 0 AND ISNULL(l.Huy_lop,0) = 0 AND k.Nam_hoc = @nh AND (@thu = 0 OR s.Thu = @thu - 2) AND kb.Tuan_thu BETWEEN @tu AND @den AND (@k = 0 OR bm.ID_khoa = @k) " &
+                "ORDER BY kb.Tuan_thu, s.Thu, s.Tiet, g1.Ho_ten",
+                P("@nh", If(Nam_hoc, "")), P("@thu", N(Thu)), P("@tu", N(Tu_tuan)), P("@den", If(N(Den_tuan) = 0, 99, N(Den_tuan))), P("@k", N(ID_khoa)))
         End Function
 
         ' The same for one week ("" year = this object's period).
