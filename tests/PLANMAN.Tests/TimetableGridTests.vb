@@ -156,4 +156,36 @@ Public Class TimetableGridTests
             DropPlan(ids)
         End Try
     End Sub
+    <Fact>
+    Public Sub ThoiKhoaBieuTheoDot_ShowsThePeriodsCreditClassesWithTheirTimesAndStudyWeeks()
+        Dim ids = MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_ngay = '2030-09-06' WHERE ID_lop_tc = " & tc(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New Modals(Function(f)
+                                               Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
+                                               If o Is Nothing Then Return False
+                                               o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030
+                                               o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
+                                               Return True
+                                           End Function)
+                    frm.cmdMo.PerformClick()
+                End Using
+                Dim fg = frm.fg
+                Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CInt(fg(i, "ID_lop_tc")) = tc(3))
+                Assert.Equal({"TKB-TC", "TKB-TC.1", "P-TKB", "Thứ 3(T1-3)"}, {"Ky_hieu", "Ten_lop_tc", "Phong_hoc", "Thoi_gian"}.Select(Function(c) CStr(fg(r, c))))
+                Dim week = Function(n As Integer) Enumerable.Range(0, fg.Cols.Count).Single(Function(c) CStr(fg(2, c)) = CStr(n))
+                Assert.Equal("H", fg(r, week(1)))
+                Assert.Equal(DBNull.Value, fg(r, week(2)))
+                Assert.Equal("Lớp sinh hoạt", fg(1, week(2) + 1))
+                Assert.Equal("TKB-L1", fg(r, week(2) + 1))
+            End Using
+        Finally
+            TimetableScreenTests.DropCreditClass(tc)
+            DropPlan(ids)
+        End Try
+    End Sub
 End Class

@@ -363,8 +363,64 @@ Namespace ESS.Bussines
             Return dt.DefaultView.ToTable
         End Function
 
+        ' The period's credit classes as the class timetable screens lay them out, one row each: 15 key columns (hidden there),
+        ' the subject and class fields, lecturers, rooms and times of its sessions, ID_phong, ID_cb, Giai_doan, then one column
+        ' "T<week of year>" per week the screens head (a Monday-Sunday span of the period, "H" where the class has sessions)
+        ' and the administrative classes last.
         Public Function Baocao_TKB_Lop(Optional filter As Object = Nothing) As DataTable
-            Return Tkb(MonFilter(filter))
+            Dim dt As New DataTable
+            For Each c In {"ID_lop_tc", "ID_mon_tc", "idx_lop", "ID_mon", "ID_lop_lt", "isThuc_hanh", "STT_lop", "ID_lops", "ID_he", "ID_khoa", "ID_nganh", "ID_chuyen_nganh", "Khoa_hoc", "ID_khoa_quan_ly", "Ky_dang_ky",
+                             "Ky_hieu", "Ten_mon", "So_hoc_trinh", "Ly_thuyet", "Thuc_hanh", "Bai_tap", "Bai_tap_lon", "Tong_tiet", "Ky_hieu_lop_tc", "Ten_lop_tc", "So_sv_min", "So_sv_max", "So_tiet_tuan", "Ca_hoc",
+                             "Giao_vien", "Phong_hoc", "Thoi_gian", "ID_phong", "ID_cb", "Giai_doan"}
+                dt.Columns.Add(c, If(c.StartsWith("ID_") AndAlso c <> "ID_lops" AndAlso c <> "ID_cb" OrElse c = "idx_lop" OrElse c = "Khoa_hoc" OrElse c = "Ky_dang_ky", GetType(Integer), GetType(String)))
+            Next
+            Dim weeks As New List(Of Tuple(Of Integer, Date, Date))
+            Dim tuan As Integer = DatePart(DateInterval.WeekOfYear, Tu_ngay), pre As Date = Tu_ngay, cur As Date = Tu_ngay.AddDays(1)
+            While cur <= Den_ngay
+                If tuan <> DatePart(DateInterval.WeekOfYear, cur) AndAlso cur.DayOfWeek = DayOfWeek.Sunday Then
+                    weeks.Add(Tuple.Create(tuan, pre, cur))
+                    cur = cur.AddDays(1) : pre = cur : tuan = DatePart(DateInterval.WeekOfYear, cur)
+                End If
+                cur = cur.AddDays(1)
+            End While
+            For Each w In weeks : dt.Columns.Add("T" & w.Item1, GetType(String)) : Next
+            dt.Columns.Add("Ten_lop_sinh_hoat", GetType(String))
+            Dim lops As Dictionary(Of Integer, DataRow) = Q("SELECT l.ID_lop, l.Ten_lop, l.ID_he, l.ID_khoa, l.Khoa_hoc, l.ID_chuyen_nganh, cn.ID_nganh FROM STU_Lop l LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = l.ID_chuyen_nganh").Rows.Cast(Of DataRow).ToDictionary(Function(r) N(r("ID_lop")))
+            Dim rooms As Dictionary(Of Integer, String) = Q("SELECT ID_phong, So_phong FROM dmPhongHoc").Rows.Cast(Of DataRow).ToDictionary(Function(r) N(r("ID_phong")), Function(r) Str(r("So_phong")))
+            Dim gvs As Dictionary(Of String, String) = Q("SELECT ID_cb, Ho_ten FROM PLAN_GiaoVien").Rows.Cast(Of DataRow).GroupBy(Function(r) Str(r("ID_cb"))).ToDictionary(Function(g) g.Key, Function(g) Str(g.First()("Ho_ten")))
+            Dim pick = MonFilter(filter)
+            For Each c As DataRow In Q("SELECT l.ID_lop_tc, l.ID_mon_tc, m.ID_mon, l.ID_lop_lt, l.isThuc_hanh, l.STT_lop, l.ID_lops, bm.ID_khoa AS ID_khoa_quan_ly, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Ly_thuyet, m.Thuc_hanh, " &
+                                       "m.Bai_tap, m.Bai_tap_lon, m.Ky_hieu_lop_tc, l.Ten_lop_hp, l.So_sv_min, l.So_sv_max, l.So_tiet_tuan, l.Ca_hoc FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
+                                       "JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon LEFT JOIN dmBoMon bm ON bm.ID_bm = dm.ID_bm WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop", P("@k", Ky_dang_ky)).Rows
+                Dim id As Integer = N(c("ID_lop_tc"))
+                Dim idx = Enumerable.Range(0, ds_sukiens.Count).Where(Function(i) ds_sukiens.Items(i).ID_lop_tc = id).ToList
+                If idx.Count > 0 AndAlso Not idx.Any(Function(i) pick(ds_sukiens.Rows(i))) OrElse idx.Count = 0 AndAlso filter IsNot Nothing Then Continue For
+                Dim sks = idx.Select(Function(i) ds_sukiens.Items(i)).ToList
+                Dim placed = sks.Where(Function(s) s.Thu >= 0 AndAlso s.Tiet >= 0).OrderBy(Function(s) s.Thu).ThenBy(Function(s) s.Tiet).ToList
+                Dim lopIds = Str(c("ID_lops")).Split(","c).Where(Function(x) IsNumeric(x) AndAlso lops.ContainsKey(CInt(x))).Select(Function(x) lops(CInt(x))).ToList
+                Dim first As DataRow = lopIds.FirstOrDefault
+                Dim r As DataRow = dt.NewRow
+                For Each f In {"ID_lop_tc", "ID_mon_tc", "ID_mon", "ID_lop_lt", "STT_lop", "ID_lops", "ID_khoa_quan_ly", "Ky_hieu", "Ten_mon", "Ly_thuyet", "Thuc_hanh", "Bai_tap", "Bai_tap_lon", "Ky_hieu_lop_tc", "So_sv_min", "So_sv_max", "So_tiet_tuan", "Ca_hoc"}
+                    r(f) = c(f)
+                Next
+                r("idx_lop") = id : r("isThuc_hanh") = Str(c("isThuc_hanh")) : r("Ky_dang_ky") = Ky_dang_ky
+                r("So_hoc_trinh") = Str(c("So_tin_chi")) : r("Ten_lop_tc") = c("Ten_lop_hp")
+                r("Tong_tiet") = N(c("Ly_thuyet")) + N(c("Thuc_hanh")) + N(c("Bai_tap")) + N(c("Bai_tap_lon"))
+                If first IsNot Nothing Then
+                    For Each f In {"ID_he", "ID_khoa", "ID_nganh", "ID_chuyen_nganh", "Khoa_hoc"} : r(f) = first(f) : Next
+                End If
+                r("Giao_vien") = String.Join(vbCrLf, sks.Where(Function(s) gvs.ContainsKey(s.ID_cb)).Select(Function(s) gvs(s.ID_cb)).Distinct)
+                r("Phong_hoc") = String.Join(vbCrLf, placed.Where(Function(s) rooms.ContainsKey(s.ID_phong)).Select(Function(s) rooms(s.ID_phong)).Distinct)
+                r("Thoi_gian") = String.Join(vbCrLf, placed.Select(Function(s) If(s.Thu = 6, "Chủ nhật", "Thứ " & (s.Thu + 2)) & "(T" & (s.Tiet + 1) & "-" & (s.Tiet + s.So_tiet) & ")"))
+                If sks.Any(Function(s) s.ID_phong > 0) Then r("ID_phong") = sks.First(Function(s) s.ID_phong > 0).ID_phong
+                If sks.Any(Function(s) s.ID_cb <> "") Then r("ID_cb") = sks.First(Function(s) s.ID_cb <> "").ID_cb
+                For Each w In weeks
+                    If placed.Any(Function(s) s.Tu_ngay <= w.Item3 AndAlso s.Den_ngay >= w.Item2) Then r("T" & w.Item1) = "H"
+                Next
+                r("Ten_lop_sinh_hoat") = String.Join(", ", lopIds.Select(Function(l) Str(l("Ten_lop"))))
+                dt.Rows.Add(r)
+            Next
+            Return dt
         End Function
 
         Public Function Baocao_TKB_Lop_TinChi(Optional filter As Object = Nothing) As DataTable
