@@ -50,8 +50,135 @@ Public Class TimetableScreenTests
                 Assert.Equal(DBNull.Value, v.GetRowCellValue(h, "Thu_0"))
                 Assert.Equal("TKB-L1", v.GetRowCellValue(h, "Ten_lop"))
                 Assert.Equal("Đã xếp 1/1", frm.lbSoSukien.Text)
+                frm.printToanTruong.PerformClick()
+                Dim texts = TimetableGridTests.ReportTexts()
+                Assert.Contains("THỜI KHÓA BIỂU TOÀN TRƯỜNG HỌC KỲ 01 NĂM HỌC 2030-2031", texts)
+                Assert.Equal({"Môn tín chỉ TKB", "TKB-TC", "TKB-TC.1"}, texts.SkipWhile(Function(t) t <> "Môn tín chỉ TKB").Where(Function(t) t <> "").Take(3))
+                Assert.Contains("Thứ 3, tiết 1-3", texts)
+                Assert.Contains("P-TKB", texts)
             End Using
         Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub XemThoiKhoaBieuTheoSinhVien_ListsTheStudentsSessionsWithTheirPeriodsAndWeeks()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Const sv As String = "00000000-0000-0000-0000-00000000b001"
+        Dim cn = Ins("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành TKB')")
+        Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & sv & "', N'SV-TKB', N'Sinh viên TKB')")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & ids(4) & ", 0)")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'" & sv & "', " & tc(3) & ", 1, 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXemThoiKhoaBieuTheoSinhVien(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = "2030-2031"
+                frm.cmbHocKy.SelectedValue = 1
+                frm.cmbDot.SelectedValue = 1
+                frm.txtMa_sv.Text = "SV-TKB"
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.txtMa_sv, {New KeyPressEventArgs(ChrW(13))})
+                Assert.Equal("Sinh viên TKB - Lớp: TKB-L1 - CN: Chuyên ngành TKB", frm.lbThongTin.Text)
+                Dim v = frm.BandedGridView1
+                Assert.Equal(1, v.DataRowCount)
+                Assert.Equal({"TKB-TC", "TKB-TC.1", "3", "1", "3", "P-TKB", "12"}, {"Ky_hieu", "Ten_lop_hp", "Thu", "Tiet", "So_tiet", "So_phong", "Tuans"}.Select(Function(c) CStr(v.GetRowCellValue(0, c))))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & sv & "'")
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'" & sv & "'")
+            Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'" & sv & "'")
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub XepThoiKhoaBieuDonGian_ListsTheLevelsCreditClassesWithTheirPeriodsAndRoomsByDay()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXepThoiKhoaBieu_DonGian(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.luDot.EditValue = tc(0)
+                frm.luID_he.EditValue = ids(3)
+                Dim v = frm.bgrvDanhSach
+                Assert.Equal(1, v.DataRowCount)
+                Assert.Equal({"TKB-TC", "TKB-TC.1", "1-3,P-TKB", ""}, {"Ky_hieu", "Ten_lop_tc", "Thu_1", "Thu_2"}.Select(Function(c) v.GetRowCellValue(0, c).ToString()))
+                Assert.Equal(New Date(2030, 9, 4), v.GetRowCellValue(0, "Tu_ngay"))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub MoLopVaPhanPhong_ListsThePeriodsCreditClasses()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmMoLopVaPhanPhong(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                Application.DoEvents()
+                frm.cmbNamHoc.SelectedValue = 2030
+                frm.cmbHocKy.SelectedValue = 1
+                frm.luDot.EditValue = tc(0)
+                frm.btnReload.PerformClick()
+                Dim v = frm.bgrvDanhSach
+                Dim h = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
+                Assert.Equal({"TKB-TC", "Môn tín chỉ TKB", "TKB-TC.1", "P-TKB", "1", "2"}, {"Ky_hieu", "Ten_mon", "Ten_lop_tc", "Ten_phong", "Tu_tuan", "Den_tuan"}.Select(Function(c) v.GetRowCellValue(h, c).ToString()))
+                Assert.Empty(answer.Seen)
+                v.SetRowCellValue(h, "Chon", True)
+                frm.btnThoiKhoaBieuLopTinChi.PerformClick()
+                Dim texts = TimetableGridTests.ReportTexts()
+                Assert.Contains("TKB-TC.1", texts)
+                Assert.Contains("Thứ 3(T1-3)", texts)
+                Assert.Contains("P-TKB", texts)
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub XemLichGiangTuanThu_ListsTheTeachingUnitsOfTheDayInTheWeeks_InTheirSessionsRoom()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Const gv As String = "00000000-0000-0000-0000-00000000b0c1"
+        Dim sk = CInt(Connect.ExecuteScalar("SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3)))
+        Dim bai = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai (ID_lop_tc, Ten_bai) VALUES (" & tc(3) & ", N'Bài mở đầu')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'GV-TKB', N'Giảng viên TKB', 1)")
+        For w As Integer = 1 To 2
+            Connect.Execute("INSERT INTO PLAN_SuKienTinChi_TC_KhauBai (ID_su_kien, Tuan_thu, ID_cb, ID_khau_bai, So_tiet_lt, So_tiet_th, ID_phong_lich_giang) VALUES (" & sk & ", " & w & ", N'" & gv & "', " & bai & ", 3, 0, 0)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_Xem_LichGiang_TuanThu(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = 2030
+                frm.cmbTu_tuan.SelectedValue = ids(1)
+                frm.cmbDen_tuan.SelectedValue = ids(2)
+                frm.cmbThu.SelectedIndex = 1
+                frm.btnLoad_data.PerformClick()
+                Dim g = frm.grdDanhSachLop
+                Assert.Equal(2, g.Rows.Count)
+                For i As Integer = 0 To 1
+                    Assert.Equal({"TKB-TC.1", "Giảng viên TKB", CStr(i + 1), "3", "1", "3", "P-TKB", "Bài mở đầu"}, {frm.Ten_lop_hp, frm.Ho_ten1, frm.colTu_tuan, frm.colThu, frm.Tu_tiet, frm.So_tiet, frm.So_phong, frm.Ten_bai}.Select(Function(c) CStr(g.Rows(i).Cells(c.Index).Value)))
+                Next
+                frm.cmbThu.SelectedIndex = 2
+                frm.btnLoad_data.PerformClick()
+                Assert.Equal(0, frm.grdDanhSachLop.Rows.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SuKienTinChi_TC_KhauBai WHERE ID_su_kien = " & sk)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai WHERE ID = " & bai)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
             DropCreditClass(tc)
             TimetableGridTests.DropPlan(ids)
         End Try
