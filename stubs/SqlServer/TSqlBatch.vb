@@ -625,6 +625,8 @@ Namespace SqlServerStandIn
                 Case TypeOf val Is Integer, TypeOf val Is Long, TypeOf val Is Short, TypeOf val Is Boolean, TypeOf val Is Decimal,
                      TypeOf val Is Double, TypeOf val Is Single, TypeOf val Is Byte(), TypeOf val Is TimeSpan
                     p.Value = val
+                Case TypeOf val Is [Enum]
+                    p.Value = Convert.ChangeType(val, [Enum].GetUnderlyingType(val.GetType()))
                 Case Else
                     p.NpgsqlDbType = NpgsqlDbType.Text : p.Value = val.ToString()
             End Select
