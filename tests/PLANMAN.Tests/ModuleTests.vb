@@ -49,4 +49,36 @@ Public Class ModuleTests
             server.Stop()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub QuanLyNotification_ListsTheNoticesSentInTheDateRange_AndTheFocusedOnesReceivers()
+        Assert.True(Program.SignIn("admin"))
+        Dim sent = Function(title As String, day As Date) CInt(Connect.ExecuteScalar("INSERT INTO Plan_ThongBao (ID_cb_tao, Tieu_de, Noi_dung, Loai_thong_bao, Cap_thong_bao, Ngay_gui) VALUES (@u, @t, N'', 1, 1, @d) SELECT @@IDENTITY",
+                                                                                        New SqlClient.SqlParameter("@u", mdlCommon.gobjUser.UserID), New SqlClient.SqlParameter("@t", title), New SqlClient.SqlParameter("@d", day)))
+        Dim recent = sent("Thông báo tuần này", Date.Today.AddDays(-1))
+        sent("Thông báo tháng trước", Date.Today.AddDays(-40))
+        Connect.Execute("INSERT INTO Plan_ThongBao_NguoiNhan (ID_thong_bao, ID_cb_nhan, Da_doc) VALUES (@id, @cb, 1)", New SqlClient.SqlParameter("@id", recent), New SqlClient.SqlParameter("@cb", mdlCommon.gobjUser.UserID))
+        Try
+            Using frm As New lorlaVia_QuanLyNotification()
+                frm.Show()
+                ' The first list loads on a worker thread; the screen follows the focused row once that load has ended.
+                Dim start As Date = Date.Now
+                Do While (frm.grcDanhSach.DataSource Is Nothing OrElse Date.Now < start.AddSeconds(1)) AndAlso Date.Now < start.AddSeconds(10)
+                    Application.DoEvents()
+                Loop
+                Dim titles = Function() Enumerable.Range(0, frm.grvDanhSach.RowCount).Select(Function(h) CStr(frm.grvDanhSach.GetRowCellValue(h, "Tieu_de"))).ToArray()
+                Assert.Equal({"Thông báo tháng trước", "Thông báo tuần này"}, titles())
+                frm.grvDanhSach.FocusedRowHandle = 1
+                Assert.Equal("Quản trị hệ thống", CStr(frm.grvDanhSachNguoiNhan.GetRowCellValue(0, "Ho_ten")))
+                frm.dtpTu_ngay.Value = Date.Today.AddDays(-7)
+                frm.dtpTu_ngay.Checked = True
+                frm.btnLoc.PerformClick()
+                Assert.Equal({"Thông báo tuần này"}, titles())
+                Assert.Equal("1 / 1", CStr(frm.grvDanhSach.GetRowCellValue(0, "So_luong_xem")))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM Plan_ThongBao_NguoiNhan WHERE ID_thong_bao = @id", New SqlClient.SqlParameter("@id", recent))
+            Connect.Execute("DELETE FROM Plan_ThongBao WHERE Tieu_de IN (N'Thông báo tuần này', N'Thông báo tháng trước')")
+        End Try
+    End Sub
 End Class
