@@ -199,7 +199,8 @@ Namespace C1.Win.C1FlexGrid
                 End If
             End If
             Dim c = _cols(col)
-            If c.DataType IsNot Nothing AndAlso value IsNot Nothing AndAlso Not c.DataType.IsInstanceOfType(value) Then
+            ' Fixed (header) rows hold captions as they are; only the data rows take the column's type.
+            If row >= _rows.Fixed AndAlso c.DataType IsNot Nothing AndAlso value IsNot Nothing AndAlso Not c.DataType.IsInstanceOfType(value) Then
                 Try
                     value = Convert.ChangeType(value, c.DataType)
                 Catch ex As Exception
