@@ -1066,7 +1066,8 @@ CREATE TABLE dbo.[PLAN_GiaoVien] (
     [Ngay_sinh] DATETIME,
     [SDT] NVARCHAR(200),
     [Thinh_giang] BIT DEFAULT 0,
-    [UserGroup] INT
+    [UserGroup] INT,
+    [Email] NVARCHAR(200)
 )
 GO
 
@@ -1270,9 +1271,12 @@ GO
 
 CREATE TABLE dbo.[PLAN_KeHoachThi_DotThi_Main] (
     [ID_dot_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Dot_thi] NVARCHAR(200),
+    [Dot_thi] INT,
     [Hoc_ky] INT,
-    [Nam_hoc] NVARCHAR(20)
+    [Nam_hoc] NVARCHAR(20),
+    [Mo_ta] NVARCHAR(500),
+    [Tu_ngay] DATETIME,
+    [Den_ngay] DATETIME
 )
 GO
 
@@ -1280,7 +1284,8 @@ CREATE TABLE dbo.[PLAN_KeHoachThi_DotThi_NhomThi] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_dot_thi] INT,
     [ID_mon] INT,
-    [ID_lop_tc] INT
+    [ID_lop_tc] INT,
+    [Nhom_thi_so] INT
 )
 GO
 
@@ -1298,6 +1303,13 @@ CREATE TABLE dbo.[PLAN_KeHoachTuan] (
     [ID_kh] INT,
     [Tu_ngay] DATETIME,
     [Tuan_thu] INT
+)
+GO
+
+CREATE TABLE dbo.[PLAN_KeHoachTuan_Lock] (
+    [ID_kh_tuan] INT,
+    [UserID] INT,
+    [Lock] BIT DEFAULT 0
 )
 GO
 
