@@ -3,7 +3,7 @@ Imports System.Text.RegularExpressions
 Imports Xunit
 Imports PLANMAN
 
-' The main menu: every entry opens its screen on the new database without a database error.
+' The main menu: every entry opens its screen (it is in the build) on the new database without a database error.
 <Collection("Program")>
 Public Class MenuTests
     <Fact>
@@ -33,7 +33,7 @@ Public Class MenuTests
                     child.Close()
                     child.Dispose()
                 Next
-                faults.AddRange(said.Where(Function(s) Regex.IsMatch(s, "(?i)sql|column|relation|procedure|function|does not exist|syntax|exception|object reference|argument|invalid|cannot|must declare|conversion|^Lỗi")).Select(Function(s) entry.Name & " — " & s))
+                faults.AddRange(said.Where(Function(s) Regex.IsMatch(s, "(?i)sql|column|relation|procedure|function|does not exist|syntax|exception|object reference|argument|invalid|cannot|must declare|conversion|chưa có trong bản dựng|^Lỗi")).Select(Function(s) entry.Name & " — " & s))
             Next
         End Using
         Assert.True(faults.Count = 0, String.Join(vbLf, faults))
