@@ -35,8 +35,10 @@ Public Class EditorDialogTests
                                            item.btnThoat.PerformClick()
                                        End Sub
                 frm.Show()
-                Dim until As Date = Date.Now.AddSeconds(10)
-                Do While frm.grcDanhSach.DataSource Is Nothing AndAlso Date.Now < until
+                ' The first list loads on a worker thread; the screen marks the end of that load in mLoad.
+                Dim loaded = GetType(lorlaVia_QuanLyNotification).GetField("mLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim until As Date = Date.Now.AddSeconds(20)
+                Do Until CBool(loaded.GetValue(frm)) OrElse Date.Now > until
                     Application.DoEvents()
                 Loop
                 drive.Start()

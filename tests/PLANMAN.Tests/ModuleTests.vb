@@ -61,9 +61,10 @@ Public Class ModuleTests
         Try
             Using frm As New lorlaVia_QuanLyNotification()
                 frm.Show()
-                ' The first list loads on a worker thread; the screen follows the focused row once that load has ended.
-                Dim start As Date = Date.Now
-                Do While (frm.grcDanhSach.DataSource Is Nothing OrElse Date.Now < start.AddSeconds(1)) AndAlso Date.Now < start.AddSeconds(10)
+                ' The first list loads on a worker thread; the screen marks the end of that load in mLoad.
+                Dim loaded = GetType(lorlaVia_QuanLyNotification).GetField("mLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim until As Date = Date.Now.AddSeconds(20)
+                Do Until CBool(loaded.GetValue(frm)) OrElse Date.Now > until
                     Application.DoEvents()
                 Loop
                 Dim titles = Function() Enumerable.Range(0, frm.grvDanhSach.RowCount).Select(Function(h) CStr(frm.grvDanhSach.GetRowCellValue(h, "Tieu_de"))).ToArray()
