@@ -112,6 +112,48 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' Merging the plans of one subject in two classes: both plans get the merged class, and the one without weekly periods
+    ' takes those of the one that has them.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_MergesTwoClassesPlansOfASubject()
+        Const namHoc As String = "2098-2099"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GH-M1', N'Môn ghép')")
+        Dim lops = {NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'GH-A', 98, 0)"), NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'GH-B', 98, 0)")}
+        Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & kms(0) & ", " & plan(2) & ", 6)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is lorlaVia_LuaChonLopMonHanhChinh Then
+                                                 CType(d, lorlaVia_LuaChonLopMonHanhChinh).chkAll.Checked = True
+                                                 CType(d, lorlaVia_LuaChonLopMonHanhChinh).btnLuu.PerformClick()
+                                             ElseIf d.Text = "Xác nhận" Then
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = kms(0))
+                frm.btnGhepLop.PerformClick()
+            End Using
+            Assert.Equal(4, seen.Count)
+            Dim idGhep = CInt(Connect.ExecuteScalar("SELECT ID_lop_ghep FROM Plan_LopGhep WHERE Ten_lop_ghep = N'GH-A_GH-B'"))
+            Assert.Equal(lops(0) & "," & lops(1), Connect.ExecuteScalar("SELECT ID_lops FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep))
+            Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachMon WHERE ID_lop_ghep = " & idGhep)))
+            Assert.Equal(6, CInt(Connect.ExecuteScalar("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & kms(1) & " AND ID_kh_tuan = " & plan(2))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_LopGhepChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM Plan_LopGhep WHERE Ten_lop_ghep = N'GH-A_GH-B'")
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' The year plan: a symbol per class and week, chosen over the selected week cells, saved and printed per class.
     <Fact>
     Public Sub LapKeHoachNam_MarksSelectedWeeksOfAClass_SavesAndPrintsThem()
