@@ -154,6 +154,39 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' The specialisations' plan takes each class's subjects of the term from its curriculum, then lists them.
+    <Fact>
+    Public Sub KeHoachMonChuyenNganh_TakesTheTermsSubjectsFromTheCurriculum()
+        Dim nam = Date.Today.Year + 5
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN kế hoạch thử')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_chuyen_nganh) VALUES (" & idCn & ")")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'CN-M1', N'Môn chương trình')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 30, 15, 3), (" & idDt & ", " & idMon & ", 2, 30, 0, 2)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, ID_chuyen_nganh, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'CN-LOP1', " & idDt & ", " & idCn & ", 31, N'" & nam & "-" & (nam + 4) & "', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmKeHoachMonChuyenNganh(), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = nam
+                frm.cmbHocKy.SelectedValue = 1
+                frm.btnLoad.PerformClick()
+                frm.btnDongBo.PerformClick()
+                frm.btnLoad.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.DataRowCount).Single()
+                Assert.Equal({"Môn chương trình", "CN-LOP1", "45"}, {view.GetRowCellValue(h, "Ten_mon"), view.GetRowCellValue(h, "Ten_lop"), view.GetRowCellValue(h, "Con_lai")})
+                Assert.Equal(2, answer.Seen.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+        End Try
+    End Sub
+
     ' The year plan: a symbol per class and week, chosen over the selected week cells, saved and printed per class.
     <Fact>
     Public Sub LapKeHoachNam_MarksSelectedWeeksOfAClass_SavesAndPrintsThem()
