@@ -10,15 +10,18 @@ Public Class PlanTests
     End Function
 
     ' Acts once on each modal form that opens (act gets the form: a dialog the screen opens to ask for its settings),
-    ' then closes it when still open; notes each one's title and labels in seen.
+    ' then closes it when still open; notes each one's title and labels in seen. The act runs after the timer's tick,
+    ' so that the dialogs it opens in turn are answered too.
     Friend Shared Function OnModal(seen As List(Of String), Optional act As Action(Of Form) = Nothing) As Timer
         Dim tm As New Timer With {.Interval = 50}
         Dim done As New HashSet(Of Form)
         AddHandler tm.Tick, Sub()
                                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso done.Add(x)).ToList()
                                     seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                                    If act IsNot Nothing Then act(f)
-                                    If Not f.IsDisposed Then f.Close()
+                                    f.BeginInvoke(Sub()
+                                                      If act IsNot Nothing Then act(f)
+                                                      If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                                                  End Sub)
                                 Next
                             End Sub
         tm.Start()
@@ -228,6 +231,40 @@ Public Class PlanTests
             Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
             Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Copying a class's year plan to the ticked classes of its level, intake and specialisation.
+    <Fact>
+    Public Sub KeHoachNam_SaoChepTheoLop_CopiesAClassesWeeksToTheTickedClasses()
+        Const namHoc As String = "2088-2089"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ sao chép')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN sao chép')")
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'T', N'Thi thử')")
+        Dim lops = {"SC-A", "SC-B"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, Ra_truong) VALUES (N'" & t & "', " & idHe & ", 88, " & idCn & ", 0)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & lops(0) & ", " & plan(1) & ", " & idKyHieu & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmKeHoachNam_SaoChepTheoLop(),
+                  answer = OnModal(seen, Sub(d)
+                                             If d Is frm Then
+                                                 frm.chkAll1.Checked = True
+                                                 frm.cmdCopy.PerformClick()
+                                             End If
+                                         End Sub)
+                frm.ShowDialog(lops(0), namHoc)
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal(idKyHieu, CInt(Connect.ExecuteScalar("SELECT ID_ky_hieu FROM PLAN_KeHoachLop WHERE ID_lop = " & lops(1) & " AND ID_kh_tuan = " & plan(1))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
             DeleteTermPlan(namHoc)
         End Try
     End Sub
