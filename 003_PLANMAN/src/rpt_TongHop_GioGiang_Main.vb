@@ -26,9 +26,8 @@ Public Class rpt_TongHop_GioGiang_Main
 
     Private Sub XrSubreport1_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles XrSubreport1.BeforePrint
         Dim mRpt_TongHop_GioGiang_Sub As rpt_TongHop_GioGiang_Sub = XrSubreport1.ReportSource
-        ' The hidden ID_CB cell carries the current lecturer's key. It is compared unquoted here,
-        ' so it must be numeric.
-        mdtSub.DefaultView.RowFilter = "ID_CB=" & ID_CB.Text.Trim
+        ' The hidden ID_CB cell carries the current lecturer's key (text: a number or a GUID), compared quoted.
+        mdtSub.DefaultView.RowFilter = "ID_CB='" & ID_CB.Text.Trim.Replace("'", "''") & "'"
         mRpt_TongHop_GioGiang_Sub.DataSource = mdtSub.DefaultView
         mRpt_TongHop_GioGiang_Sub.binding()
     End Sub

@@ -152,4 +152,45 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong IN (" & rooms(0) & ", " & rooms(1) & ")")
         End Try
     End Sub
+
+    ' A lecturer's teaching hours of a term: the periods of the credit-class sessions over their weeks, and those times the
+    ' subject's coefficient, printed per department.
+    <Fact>
+    Public Sub ThongKeGioGiang_PrintsALecturersPeriodsOfTheTerm()
+        Const namHoc As String = "2086-2087"
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn giờ giảng')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'GG-CB1', N'GG-CB1', N'Giảng viên giờ giảng', " & idBm & ", 1)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GG-M1', N'Môn giờ giảng')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & namHoc & "', 1)")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, He_so) VALUES (" & ky & ", " & idMon & ", 1.5)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'GG-M1-01', 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, ID_cb, So_tiet, Tu_tuan, Den_tuan, Thu) VALUES (" & lopTc & ", N'GG-CB1', 3, 1, 10, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmThongKeGioGiang(), answer = PlanTests.OnModal(seen)
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbID_bm.SelectedValue = idBm
+                frm.cmdThongKe_GioGiang.PerformClick()
+                Dim texts = PlanTests.PreviewTexts()
+                Assert.Contains("Giảng viên giờ giảng", texts)
+                Assert.Contains("GG-M1-01", texts)
+                Assert.Contains(texts, Function(t) t = "30" OrElse t = "30.00")
+                Assert.Contains(texts, Function(t) t = "45" OrElse t = "45.00")
+            End Using
+            Assert.Empty(seen)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'GG-CB1'")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
 End Class
