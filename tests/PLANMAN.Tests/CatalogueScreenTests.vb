@@ -1,0 +1,86 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Catalogue screens: a grid whose row buttons open an item dialog that saves through a procedure.
+<Collection("Program")>
+Public Class CatalogueScreenTests
+    ''' <summary>Runs press; the first dialog of type T that opens is filled by fill and closed, other dialogs are
+    ''' recorded in the list returned and answered through the button named answer (or closed).</summary>
+    Friend Shared Function Through(Of T As Form)(press As Action, fill As Action(Of T), Optional answer As String = "") As List(Of String)
+        Dim seen As New List(Of String), filled As Boolean
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           If TypeOf f Is T Then
+                                               If filled Then Continue For
+                                               filled = True
+                                               f.BeginInvoke(Sub()
+                                                                 fill(DirectCast(f, T))
+                                                                 If Not f.IsDisposed Then f.Close()
+                                                             End Sub)
+                                           Else
+                                               seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                               Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
+                                               If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            press()
+        End Using
+        Return seen
+    End Function
+
+    ''' <summary>Presses the button of the focused row's cell in the column.</summary>
+    Friend Shared Sub PressCell(view As DevExpress.XtraGrid.Views.Grid.GridView, column As DevExpress.XtraGrid.Columns.GridColumn)
+        view.FocusedColumn = column
+        view.ShowEditor()
+        view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+    End Sub
+
+    Private Shared Function RowOf(view As DevExpress.XtraGrid.Views.Grid.GridView, field As String, value As Object) As Integer
+        Return Enumerable.Range(0, view.RowCount).First(Function(h) Equals(view.GetRowCellValue(h, field), value))
+    End Function
+
+    <Fact>
+    Public Sub DanhMucGioHoc_AddsEditsAndDeletesAPeriod()
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (91, N'Ca thử')")
+        Connect.Execute("INSERT INTO dmGioHoc (Tiet, Ca, Gio_bat_dau) VALUES (90, 91, N'6 giờ 00')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioHoc()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = RowOf(view, "Tiet", 91)
+                Dim seen = Through(Of lorlaVia_DanhMucGioHoc_Item)(Sub() PressCell(view, frm.GridColumn6),
+                    Sub(d)
+                        d.nrTiet.Value = 93
+                        d.luCa.EditValue = 91
+                        d.dtpTuGio.Value = Date.Today.AddHours(7).AddMinutes(5)
+                        d.dtpDenGio.Value = Date.Today.AddHours(7).AddMinutes(50)
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Contains(seen, Function(s) s.Contains("Thành công"))
+                Dim saved = Connect.SelectTable("SELECT Gio_bat_dau, Gio_ket_thuc_code, TimeStart FROM dmGioHoc WHERE Tiet = 92 AND Ca = 91")
+                Assert.Equal("7 giờ 05", saved.Rows(0)("Gio_bat_dau"))
+                Assert.Equal("075000", saved.Rows(0)("Gio_ket_thuc_code"))
+                view.FocusedRowHandle = RowOf(view, "Tiet", 93)
+                Through(Of lorlaVia_DanhMucGioHoc_Item)(Sub() PressCell(view, frm.GridColumn7), Sub(d)
+                                                                                                   Assert.Equal(93D, d.nrTiet.Value)
+                                                                                                   d.nrTiet.Value = 95
+                                                                                                   d.btnLuu.PerformClick()
+                                                                                               End Sub)
+                view.FocusedRowHandle = RowOf(view, "Tiet", 95)
+                Using answer As New Dialogs("Yes")
+                    PressCell(view, frm.GridColumn8)
+                End Using
+                Assert.DoesNotContain(Enumerable.Range(0, view.RowCount), Function(h) Equals(view.GetRowCellValue(h, "Tiet"), 95))
+            End Using
+            Assert.Equal(0, Connect.SelectTable("SELECT ID FROM dmGioHoc WHERE Tiet IN (92, 94)").Rows.Count)
+        Finally
+            Connect.Execute("DELETE FROM dmGioHoc WHERE Ca = 91")
+            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca = 91")
+        End Try
+    End Sub
+End Class
