@@ -83,4 +83,46 @@ Public Class CatalogueScreenTests
             Connect.Execute("DELETE FROM dmCaHoc WHERE Ca = 91")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub DanhSachDotDangKy_AddsEditsAndDeletesARegistrationPeriod()
+        Dim year As Integer = Date.Today.Year + 4
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhSachDotDangKy()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.cmbNam_hoc.SelectedValue = year
+                Dim view = frm.grvDanhSach
+                Assert.Equal(0, CInt(view.GetRowCellValue(0, "Ky_dang_ky")))
+                view.FocusedRowHandle = 0
+                Dim seen = Through(Of lorlaVia_DotDangKyNew)(Sub() PressCell(view, frm.GridColumn13),
+                    Sub(d)
+                        d.luHocKy.EditValue = 2
+                        d.luNamHoc.EditValue = year
+                        d.luDot.EditValue = 3
+                        d.dtpTuNgay.Value = New Date(year, 12, 1)
+                        d.dtpDenNgay.Value = New Date(year, 12, 20)
+                        d.txtMo_ta_chi_tiet.Text = "Đợt thử"
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Contains(seen, Function(s) s.Contains("Thành công"))
+                Dim ky = CInt(Connect.ExecuteScalar("SELECT Ky_dang_ky FROM PLAN_HocKyDangKy_TC WHERE Hoc_ky = 2 AND Dot = 3 AND Nam_hoc = N'" & year & "-" & (year + 1) & "'"))
+                view.FocusedRowHandle = RowOf(view, "Ky_dang_ky", ky)
+                Assert.Equal("Đợt thử", view.GetFocusedDataRow()("Mo_ta_chi_tiet"))
+                Through(Of lorlaVia_DotDangKyNew)(Sub() PressCell(view, frm.GridColumn14), Sub(d)
+                                                                                              d.txtMo_ta_chi_tiet.Text = "Đợt sửa"
+                                                                                              d.btnLuu.PerformClick()
+                                                                                          End Sub)
+                Assert.Equal("Đợt sửa", Connect.ExecuteScalar("SELECT Mo_ta_chi_tiet FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky))
+                view.FocusedRowHandle = RowOf(view, "Ky_dang_ky", ky)
+                Using answer As New Dialogs("Yes")
+                    PressCell(view, frm.GridColumn15)
+                End Using
+                Assert.Equal(0, CInt(view.GetRowCellValue(0, "Ky_dang_ky")))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Nam_hoc = N'" & year & "-" & (year + 1) & "'")
+        End Try
+    End Sub
 End Class

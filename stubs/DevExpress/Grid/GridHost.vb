@@ -805,6 +805,11 @@ Namespace DevExpress.XtraGrid
             Return _view.Editable AndAlso gc.OptionsColumn.AllowEdit AndAlso Not gc.OptionsColumn.ReadOnly AndAlso (gc.ColumnEdit Is Nothing OrElse Not gc.ColumnEdit.ReadOnly)
         End Function
 
+        ''' A read-only view or column still opens a button editor, whose buttons act; its value is not written back.
+        Private Function ButtonsOnly(gc As GridColumn) As Boolean
+            Return _view.OptionsBehavior.Editable AndAlso gc.OptionsColumn.AllowEdit AndAlso TypeOf gc.ColumnEdit Is RepositoryItemButtonEdit
+        End Function
+
         Private Sub ToggleCheck(h As Integer, gc As GridColumn)
             If Not CanEdit(gc) OrElse Not _view.OnShowingEditor() Then Return
             Dim chk = CheckItem(gc)
@@ -832,7 +837,7 @@ Namespace DevExpress.XtraGrid
                 If CheckItem(gc) IsNot Nothing OrElse Not gc.OptionsFilter.AllowAutoFilter Then Return False
                 item = New RepositoryItemTextEdit()
             Else
-                If Not _view.IsDataRow(h) OrElse CheckItem(gc) IsNot Nothing OrElse Not CanEdit(gc) Then Return False
+                If Not _view.IsDataRow(h) OrElse CheckItem(gc) IsNot Nothing OrElse Not (CanEdit(gc) OrElse ButtonsOnly(gc)) Then Return False
                 If Not _view.OnShowingEditor() Then Return False
                 item = _view.OnCustomRowCellEdit(h, gc, gc.ColumnEdit)
                 If item Is Nothing Then
@@ -922,7 +927,7 @@ Namespace DevExpress.XtraGrid
             _editor = Nothing
             RemoveHandler ed.EditValueChanged, AddressOf EditorValueChanged
             RemoveHandler ed.Leave, AddressOf EditorLeave
-            If commit AndAlso _view IsNot Nothing Then
+            If commit AndAlso _view IsNot Nothing AndAlso (_editFilter OrElse CanEdit(_editColumn)) Then
                 If _editFilter Then
                     Dim t = Convert.ToString(ed.EditValue)
                     Dim gc = _editColumn
