@@ -36,7 +36,7 @@ Public Class lorlaVia_DotThi
         ' anything was written to the database.
         Tag = False
         Dim dt = New DataTable()
-        dt.Columns.Add("ID")
+        dt.Columns.Add("ID", GetType(Integer))
         dt.Columns.Add("Nguon_du_lieu")
         ' 0 and 1 are the only data source IDs this dialog offers.
         dt.Rows.Add(0, "Nguồn lớp tín chỉ")
