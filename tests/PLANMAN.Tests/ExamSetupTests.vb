@@ -5,6 +5,10 @@ Imports PLANMAN
 ' Exam organisation set-up: the exam periods of a term, and what is assigned to them.
 <Collection("Program")>
 Public Class ExamSetupTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
     <Fact>
     Public Sub DotThiTheoKy_AddsEditsAndDeletesAnExamPeriod()
         Dim year As Integer = Date.Today.Year + 4
@@ -47,6 +51,45 @@ Public Class ExamSetupTests
         Finally
             Connect.Execute("DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi IN (SELECT ID_dot_thi FROM TCT_DotThi WHERE Nam_hoc = N'" & namHoc & "')")
             Connect.Execute("DELETE FROM TCT_DotThi WHERE Nam_hoc = N'" & namHoc & "'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HinhThucThi_Mon_TakesTheSubjectsDefaultForm_AndSavesTheChosenOne()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim viet = NewId("INSERT INTO dmHinhThucThi (Ten_hinh_thuc, So_phut_thi) VALUES (N'Viết thử', 90)")
+        Dim vanDap = NewId("INSERT INTO dmHinhThucThi (Ten_hinh_thuc, So_phut_thi) VALUES (N'Vấn đáp thử', 15)")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ten_mon, Ky_hieu, ID_hinh_thuc_thi, So_phut_thi) VALUES (990021, N'Môn thi A', N'HT1', " & viet & ", 60), (990022, N'Môn thi B', N'HT2', NULL, NULL)")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, ID_hinh_thuc, So_phut_thi) VALUES (" & dot & ", 990021, 0, 0, 0, 0), (" & dot & ", 990022, 0, 0, 0, 0)")
+        Dim form = Function(mon As Integer) Connect.SelectTable("SELECT ID_hinh_thuc, So_phut_thi FROM TCT_DotThi_Mon WHERE ID_mon = " & mon).Rows(0)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_HinhThucThi_Mon(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = year
+                ' the period list is filled when the term changes
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.luDot.EditValue = dot
+                Assert.Equal(viet, CInt(form(990021)("ID_hinh_thuc")))
+                Assert.Equal(60, CInt(form(990021)("So_phut_thi")))
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).First(Function(h) Equals(view.GetRowCellValue(h, "ID_mon"), 990022))
+                view.FocusedColumn = frm.GridColumn3
+                view.ShowEditor()
+                view.ActiveEditor.EditValue = vanDap
+                view.CloseEditor()
+                frm.btnCapNhat.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Thành công"))
+                Assert.Equal(vanDap, CInt(form(990022)("ID_hinh_thuc")))
+                Assert.Equal(15, CInt(form(990022)("So_phut_thi")))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon IN (990021, 990022)" & vbCrLf &
+                            "DELETE FROM dmHinhThucThi WHERE ID_hinh_thuc IN (" & viet & ", " & vanDap & ")")
         End Try
     End Sub
 End Class
