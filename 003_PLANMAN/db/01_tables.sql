@@ -845,6 +845,12 @@ CREATE TABLE dbo.[PLAN_BoMon] (
 )
 GO
 
+-- Lecturers planned for the second invigilator of exams (lorlaVia_CanBoCoiThi2_DuKien).
+CREATE TABLE dbo.[PLAN_CanBo_CoiThi2_DuKien] (
+    [ID_cb] NVARCHAR(50) NOT NULL PRIMARY KEY
+)
+GO
+
 CREATE TABLE dbo.[PLAN_ChucDanh] (
     [ID_chuc_danh] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [chuc_danh] NVARCHAR(200),

@@ -45,7 +45,7 @@ Public Class lorlaVia_CanBoCoiThi2_DuKien
             Dim iDSChuaChon As DataView = grvDanhSach_CB_ChuaChon.DataSource
             For i As Integer = 0 To iDSChuaChon.Count - 1
                 If iDSChuaChon(i).Item("Chon") Then
-                    SQL = "INSERT INTO PLAN_CanBo_CoiThi2_DuKien (ID_CB) VALUES (" & iDSChuaChon(i).Item("ID_CB") & ")"
+                    SQL = "INSERT INTO PLAN_CanBo_CoiThi2_DuKien (ID_CB) VALUES (N'" & iDSChuaChon(i).Item("ID_CB") & "')"
                     clsDM.Execute(SQL)
                 End If
             Next
@@ -61,7 +61,7 @@ Public Class lorlaVia_CanBoCoiThi2_DuKien
             Dim iDSCB_DuocChon As DataView = grvDanhSachCB_DuocChon.DataSource
             For i As Integer = 0 To iDSCB_DuocChon.Count - 1
                 If iDSCB_DuocChon(i).Item("Chon") Then
-                    SQL = "DELETE PLAN_CanBo_CoiThi2_DuKien WHERE ID_CB=" & iDSCB_DuocChon(i).Item("ID_CB")
+                    SQL = "DELETE PLAN_CanBo_CoiThi2_DuKien WHERE ID_CB=N'" & iDSCB_DuocChon(i).Item("ID_CB") & "'"
                     clsDM.Execute(SQL)
                 End If
             Next

@@ -92,4 +92,31 @@ Public Class ExamSetupTests
                             "DELETE FROM dmHinhThucThi WHERE ID_hinh_thuc IN (" & viet & ", " & vanDap & ")")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CanBoCoiThi2_DuKien_MovesTheTickedLecturersIntoThePlannedList_AndBack()
+        Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ten_dv) VALUES (N'Đơn vị coi thi')")
+        Dim ids = {"00000000-0000-0000-0000-0000000000e1", "00000000-0000-0000-0000-0000000000e2"}
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_dv) VALUES (N'" & ids(0) & "', N'CT-1', N'Cán bộ 1', " & dv & "), (N'" & ids(1) & "', N'CT-2', N'Cán bộ 2', " & dv & ")")
+        Dim rowOf = Function(view As DevExpress.XtraGrid.Views.Grid.GridView, id As String) Enumerable.Range(0, view.RowCount).Where(Function(h) CStr(view.GetRowCellValue(h, "ID_cb")) = id).DefaultIfEmpty(-1).First()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_CanBoCoiThi2_DuKien()
+                frm.Show()
+                frm.grvDanhSach_CB_ChuaChon.SetRowCellValue(rowOf(frm.grvDanhSach_CB_ChuaChon, ids(1)), "Chon", True)
+                frm.cmbThem.PerformClick()
+                Assert.Equal(ids(1), CStr(Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_CanBo_CoiThi2_DuKien")))
+                Assert.Equal(-1, rowOf(frm.grvDanhSach_CB_ChuaChon, ids(1)))
+                Assert.NotEqual(-1, rowOf(frm.grvDanhSach_CB_ChuaChon, ids(0)))
+                frm.grvDanhSachCB_DuocChon.SetRowCellValue(rowOf(frm.grvDanhSachCB_DuocChon, ids(1)), "Chon", True)
+                frm.cmdXoa.PerformClick()
+                Assert.Equal(0, frm.grvDanhSachCB_DuocChon.RowCount)
+                Assert.Equal(0, Connect.SelectTable("SELECT ID_cb FROM PLAN_CanBo_CoiThi2_DuKien").Rows.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_CanBo_CoiThi2_DuKien WHERE ID_cb LIKE N'00000000-0000-0000-0000-0000000000e%'" & vbCrLf &
+                            "DELETE FROM PLAN_GiaoVien WHERE Ma_cb LIKE N'CT-%'" & vbCrLf &
+                            "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
+        End Try
+    End Sub
 End Class
