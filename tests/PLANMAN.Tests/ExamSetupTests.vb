@@ -119,4 +119,46 @@ Public Class ExamSetupTests
                             "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_MakesTheScheduledShifts_AndTheUnitsInvigilatorSlots()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ten_dv, ID_dv_cha) VALUES (N'Đơn vị coi thi', 0)")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (92, N'Ca thi thử')" & vbCrLf &
+                        "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (93, 92, N'7 giờ 00')" & vbCrLf &
+                        "INSERT INTO dmMonHoc (ID_mon, Ten_mon) VALUES (990031, N'Môn coi thi')")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", 990031, 1, 0)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", N'990031', 1, 0)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990031', 1, 0, '" & year & "-12-10', 93)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien(), answer As New Dialogs()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                frm.luDot.EditValue = dot
+                Dim shift = Connect.SelectTable("SELECT ID_gan_cb, Ngay_thi FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & " AND Tiet = 93")
+                Assert.Equal(New Date(year, 12, 10), CDate(shift.Rows(0)("Ngay_thi")))
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).First(Function(r) Equals(view.GetRowCellValue(r, "ID_gan_cb"), shift.Rows(0)("ID_gan_cb")))
+                view.FocusedRowHandle = h
+                view.SetRowCellValue(h, "DK." & dv, 2)
+                Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet c JOIN TCT_DotThi_CanBoCoiThiDuKienDonVi d ON d.ID_gan_du_kien = c.ID_gan_du_kien WHERE d.ID_dv = " & dv)))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet WHERE ID_gan_du_kien IN (SELECT ID_gan_du_kien FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & ")" & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon = 990031" & vbCrLf &
+                            "DELETE FROM dmGioThi WHERE Tiet = 93" & vbCrLf &
+                            "DELETE FROM dmCaHoc WHERE Ca = 92" & vbCrLf &
+                            "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
+        End Try
+    End Sub
 End Class
