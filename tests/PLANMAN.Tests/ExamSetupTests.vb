@@ -161,4 +161,60 @@ Public Class ExamSetupTests
                             "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ChiaSoLuongPhong_CountsASubjectsCandidates_AndDividesThemIntoRoomsOfTheTypedCapacity()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop) VALUES (N'CP-LOP')")
+        Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (Ten_lop_hp) VALUES (N'CP-LHP')")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ten_mon, So_phut_thi) VALUES (990041, N'Môn chia phòng', 90)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, ID_lop_tc, ID_nguon_du_lieu) VALUES (" & dot & ", 990041, 0, 0, " & loptc & ", 0)")
+        For i As Integer = 1 To 3
+            Dim sv = "00000000-0000-0000-0000-0000000000f" & i
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv) VALUES (N'" & sv & "', N'CP-SV" & i & "')" & vbCrLf &
+                            "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & lop & ", 0)" & vbCrLf &
+                            "INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky) VALUES (N'" & sv & "', " & loptc & ", 1, 0)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ChiaSoLuongPhong(), answers As New Timer With {.Interval = 50}
+                ' the confirmation is answered Yes, the capacity asked for is typed as 2
+                AddHandler answers.Tick, Sub()
+                                             For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                                 Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                 If box IsNot Nothing Then box.Text = "2"
+                                                 Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) {"Yes", "OK"}.Contains(x.Text.Replace("&", "")))
+                                                 If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                             Next
+                                         End Sub
+                answers.Start()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = year
+                ' the period list is filled when the term changes
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.luDot.EditValue = dot
+                Dim view = frm.grvDanhSach
+                Assert.Equal(1, view.RowCount)
+                Assert.Equal(3, CInt(view.GetRowCellValue(0, "Tong_so")))
+                view.FocusedRowHandle = 0
+                frm.mneChiaPhongTheoSoLuong.PerformClick()
+                Dim rooms = Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & " ORDER BY Ten_phong")
+                Assert.Equal({"P 1:2", "P 2:1"}, rooms.Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("Si_so")).ToArray())
+                Assert.Equal(2, frm.grvDanhSachPhong.RowCount)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM STU_DanhSach WHERE ID_lop = " & lop & vbCrLf &
+                            "DELETE FROM STU_HoSoSinhVien WHERE Ma_sv LIKE N'CP-SV%'" & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon = 990041" & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM STU_Lop WHERE ID_lop = " & lop)
+        End Try
+    End Sub
 End Class
