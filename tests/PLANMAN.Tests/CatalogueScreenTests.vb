@@ -125,4 +125,28 @@ Public Class CatalogueScreenTests
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Nam_hoc = N'" & year & "-" & (year + 1) & "'")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ChuongTrinhDaoTaoFieldName_SavesTheUsersCaptionsAndSwitches()
+        Assert.True(Program.SignIn("admin"))
+        Dim user As String = CStr(mdlCommon.gobjUser.UserID)
+        Dim id = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_ChuongTrinhDaoTaoFieldName (Caption, isActive, isEdit, UserID, FieldName) VALUES (N'Tên cũ', 1, 1, N'" & user & "', N'FN_thu') SELECT @@IDENTITY"))
+        Try
+            Using frm As New lorlaVia_ChuongTrinhDaoTaoFieldName(), answer As New Dialogs()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                Dim h = RowOf(view, "ID", id)
+                view.SetRowCellValue(h, "Caption", "Tên mới")
+                view.SetRowCellValue(h, "isActive", False)
+                frm.btnLuu.PerformClick()
+                Assert.True(CBool(frm.Tag))
+            End Using
+            Dim row = Connect.SelectTable("SELECT Caption, isActive, isEdit FROM PLAN_ChuongTrinhDaoTaoFieldName WHERE ID = " & id).Rows(0)
+            Assert.Equal("Tên mới", row("Caption"))
+            Assert.False(CBool(row("isActive")))
+            Assert.True(CBool(row("isEdit")))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoFieldName WHERE ID = " & id)
+        End Try
+    End Sub
 End Class
