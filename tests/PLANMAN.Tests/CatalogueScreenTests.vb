@@ -149,4 +149,20 @@ Public Class CatalogueScreenTests
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoFieldName WHERE ID = " & id)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub BangTheoDoiThamSoThoiKhoaBieu_ShowsTheClickedTabsScreenOnce()
+        Assert.True(Program.SignIn("admin"))
+        Using frm As New lorlaVia_BangTheoDoiThamSoThoiKhoaBieu(), answer As New Dialogs()
+            frm.Show()
+            Dim click = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            For Each page In {frm.tabPhongHoc, frm.tabGiaoVien, frm.tabPhongHoc}
+                frm.TabPaneThamSos.SelectedPage = page
+                click.Invoke(frm.TabPaneThamSos, {EventArgs.Empty})
+            Next
+            Assert.IsType(Of lorlaVia_ThamSoPhongs)(frm.tabPhongHoc.Controls.Cast(Of Control)().Single())
+            Assert.IsType(Of lorlaVia_ThamSoGiaoViens)(frm.tabGiaoVien.Controls.Cast(Of Control)().Single())
+            Assert.Empty(frm.tabMonHoc.Controls)
+        End Using
+    End Sub
 End Class
