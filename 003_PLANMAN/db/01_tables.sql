@@ -845,8 +845,9 @@ CREATE TABLE dbo.[PLAN_BoMon] (
 )
 GO
 
+-- Lecturers planned for the second invigilator of exams (lorlaVia_CanBoCoiThi2_DuKien).
 CREATE TABLE dbo.[PLAN_CanBo_CoiThi2_DuKien] (
-    [ID_CB] NVARCHAR(50) NOT NULL PRIMARY KEY
+    [ID_cb] NVARCHAR(50) NOT NULL PRIMARY KEY
 )
 GO
 
