@@ -297,4 +297,38 @@ Public Class CurriculumFrameTests
         Next
         Return Nothing
     End Function
+
+    <Fact>
+    Public Sub PhamViDangKyHocPhan_OpensTickedSubjectsToTheClass_AndRemovesThem()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ PV')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN PV')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (" & idHe & ")")
+        Subject(idDt, "PV-M1", 1, 0)
+        Subject(idDt, "PV-M2", 2, 0)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, ID_khoa, ID_dt, Nien_khoa, Ra_truong) VALUES (N'PV-K1', " & idHe & ", 1, " & idCn & ", 0, " & idDt & ", N'2024-2028', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_PhamViDangKyHocPhan(), answer As New Dialogs()
+                frm.Show()
+                frm.trvLop.trvLop.SelectedNode = FindNode(frm.trvLop.trvLop.Nodes, "PV-K1")
+                Dim view = frm.grvHocPhan, chosen = frm.grvHocPhanChon
+                Assert.Equal(2, view.RowCount)
+                view.SetRowCellValue(RowOf(view, "Ky_hieu", "PV-M1"), "Chon", True)
+                frm.cmdAdd.PerformClick()
+                Assert.Equal("PV-M1", chosen.GetRowCellValue(0, "Ky_hieu"))
+                Assert.Equal("PV-M1", Connect.ExecuteScalar("SELECT dm.Ky_hieu FROM PLAN_PhamViDangKyHocPhan_TC h JOIN dmMonHoc dm ON dm.ID_mon = h.ID_mon WHERE h.ID_lop = " & idLop))
+                chosen.SetRowCellValue(0, "Chon", True)
+                frm.cmdRemove.PerformClick()
+                Assert.Equal(0, chosen.RowCount)
+                Assert.Empty(answer.Seen)
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_PhamViDangKyHocPhan_TC WHERE ID_lop = " & idLop)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyHocPhan_TC WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            RemoveCurriculum(idDt)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class

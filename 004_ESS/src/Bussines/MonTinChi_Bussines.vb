@@ -281,7 +281,7 @@ Namespace ESS.Bussines
         End Sub
 
         Public Function HienThi_ESStkbPhamViDangKyHocPhanChon_DanhSach(ID_lop As Integer) As DataTable
-            Return Q("SELECT h.ID_mon, dm.Ky_hieu, dm.Ten_mon, dm.So_hoc_trinh, CAST(0 AS BIT) AS Chon FROM PLAN_PhamViDangKyHocPhan_TC h JOIN dmMonHoc dm ON dm.ID_mon = h.ID_mon WHERE h.ID_lop = @l ORDER BY dm.Ten_mon", P("@l", ID_lop))
+            Return Q("SELECT h.ID_mon, h.ID_lop, dm.Ky_hieu, dm.Ten_mon, dm.So_hoc_trinh, CAST(0 AS BIT) AS Chon FROM PLAN_PhamViDangKyHocPhan_TC h JOIN dmMonHoc dm ON dm.ID_mon = h.ID_mon WHERE h.ID_lop = @l ORDER BY dm.Ten_mon", P("@l", ID_lop))
         End Function
 
         Public Function HienThi_ESStkbPhamViDangKyHocPhanPhanBo_DanhSach(ID_dt As Integer) As DataTable
