@@ -58,4 +58,28 @@ Public Class BusyTimeTests
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub LuaChonPhong_GivesBackTheTickedRooms()
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'LP-CS', N'Cơ sở phòng')")
+        Connect.Execute("INSERT INTO dmPhongHoc (So_phong, ID_co_so) VALUES (N'LP-101', " & idCs & "), (N'LP-102', " & idCs & ")")
+        Try
+            Using frm As New lorlaVia_LuaChonPhong()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                Dim rooms = Enumerable.Range(0, view.RowCount).Select(Function(h) CStr(view.GetRowCellValue(h, "So_phong"))).ToList()
+                Assert.Contains("LP-101", rooms)
+                frm.chkAll.Checked = True
+                view.SetRowCellValue(rooms.IndexOf("LP-101"), "Chon", False)
+                frm.btnLuu.PerformClick()
+                Dim ticked = CType(frm.Tag, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("So_phong"))).ToList()
+                Assert.Contains("LP-102", ticked)
+                Assert.DoesNotContain("LP-101", ticked)
+                Assert.Equal(rooms.Count - 1, ticked.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+        End Try
+    End Sub
 End Class
