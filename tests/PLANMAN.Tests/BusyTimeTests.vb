@@ -82,4 +82,58 @@ Public Class BusyTimeTests
             Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
         End Try
     End Sub
+
+    ''' <summary>Presses the button of a grid row's button cell, as a click on it does.</summary>
+    Private Shared Sub PressCell(view As DevExpress.XtraGrid.Views.Grid.GridView, handle As Integer, column As DevExpress.XtraGrid.Columns.GridColumn)
+        view.FocusedRowHandle = handle
+        view.FocusedColumn = column
+        view.ShowEditor()
+        view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub LopVaLichBoSungKienThuc_AddsASessionOverThePeriod_MovesItAWeek_AndDeletesIt()
+        Dim year As Integer = Date.Today.Year + 3
+        Dim namHoc As String = year & "-" & (year + 1)
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '2030-07-01', '2030-07-07'), (" &
+                        idKh & ", 2, '2030-07-08', '2030-07-14'), (" & idKh & ", 3, '2030-07-15', '2030-07-21')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & namHoc & "', 1, '2030-07-01', '2030-07-21', 1, 3)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'BS-M1', N'Môn bổ sung')")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & idMon & ", " & ky & ", 2)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'BS-M1-01', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_QuanLyLopVaLichMonBoSungKienThuc(), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = year
+                frm.luDot.EditValue = ky
+                Assert.Equal("BS-M1-01", frm.grvDanhSachLop.GetRowCellValue(0, "Ten_lop_hp"))
+                frm.grvDanhSachLop.FocusedRowHandle = 0
+                frm.grvDanhSachLop.SelectRow(0)
+                Dim view = frm.grvDanhSachSuKien
+                PressCell(view, 0, frm.GridColumn22)
+                Assert.Equal({1, 3}, {CInt(view.GetRowCellValue(0, "Tu_tuan")), CInt(view.GetRowCellValue(0, "Den_tuan"))})
+                view.FocusedRowHandle = 0
+                view.SetRowCellValue(0, "Tu_ngay", New Date(2030, 7, 9))
+                Assert.Equal(2, CInt(view.GetRowCellValue(0, "Tu_tuan")))
+                PressCell(view, 0, frm.GridColumn17)
+                Dim row = Connect.SelectTable("SELECT Tu_tuan, Den_tuan, Tu_ngay FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc).Rows(0)
+                Assert.Equal({2, 3}, {CInt(row(0)), CInt(row(1))})
+                Assert.Equal(New Date(2030, 7, 9), CDate(row(2)))
+                PressCell(view, 0, frm.GridColumn23)
+                Assert.Equal(0, CInt(view.GetRowCellValue(0, "ID")))
+                Assert.DoesNotContain(answer.Seen, Function(x) x.StartsWith("Thông báo"))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & idKh)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
 End Class
