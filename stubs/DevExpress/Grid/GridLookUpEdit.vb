@@ -183,6 +183,8 @@ Namespace DevExpress.XtraEditors
             End If
             _grid = Nothing
             _find = Nothing
+            ' The text is shown again as the drop-down closes: rows ticked in a check-box column change it.
+            UpdateDisplay()
         End Sub
     End Class
 
