@@ -24,6 +24,7 @@ Public Class BusyTimeTests
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_QuanLyGiaoVienBan(), answer As New Dialogs("Yes")
                 frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 2
                 frm.cmbNam_hoc.SelectedValue = year
                 frm.cmbHoc_ky.SelectedValue = 1
                 Assert.Equal({1, 2}, CType(frm.cmbTuan_thu.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Tuan_thu"))).ToArray())
@@ -106,6 +107,7 @@ Public Class BusyTimeTests
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_QuanLyLopVaLichMonBoSungKienThuc(), answer As New Dialogs("Yes")
                 frm.Show()
+                frm.cmbNamHoc.SelectedValue = year - 1
                 frm.cmbNamHoc.SelectedValue = year
                 frm.luDot.EditValue = ky
                 Assert.Equal("BS-M1-01", frm.grvDanhSachLop.GetRowCellValue(0, "Ten_lop_hp"))

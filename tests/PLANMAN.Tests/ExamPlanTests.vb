@@ -52,6 +52,7 @@ Public Class ExamPlanTests
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi(), answer As New ModalForms(AddressOf TickAll)
                 frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 2
                 frm.cmbNam_hoc.SelectedValue = year
                 frm.cmbHoc_ky.SelectedValue = 1
                 frm.cmbID_dot_thi.SelectedValue = idDot
