@@ -138,4 +138,41 @@ Public Class BusyTimeTests
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub KeHoachGiangDayLopTinChi_ListsTheOpenedPeriodsClasses()
+        Dim year As Integer = Date.Today.Year + 3
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & year & "-" & (year + 1) & "', 1)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KG-M1', N'Môn kế hoạch')")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Thuc_hanh) VALUES (" & idMon & ", " & ky & ", 3, 30, 15)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, So_sv_min, So_sv_max, Huy_lop) VALUES (" & monTc & ", N'KG-M1-01', 20, 60, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 2, 1, 3, 1, 15)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_KeHoachGiangDay_LopTinCHi(), answer As New ModalForms(
+                Sub(f)
+                    Dim mo = TryCast(f, lorlaVia_MoHocKyDangKy)
+                    If mo Is Nothing Then Return
+                    mo.cmbHoc_ky.SelectedValue = 2
+                    mo.cmbNam_hoc.SelectedValue = year
+                    mo.cmbHoc_ky.SelectedValue = 1
+                    mo.cmbKy_dang_ky.SelectedValue = ky
+                    mo.cmdOpen.PerformClick()
+                End Sub)
+                frm.Show()
+                frm.cmdMo.PerformClick()
+                frm.btnView.PerformClick()
+                Dim fg = frm.fg
+                Dim row = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop_tc")) = "KG-M1-01")
+                Assert.Equal({"KG-M1", "3", "45", "60"}, {"Ky_hieu", "So_hoc_trinh", "Tong_tiet", "So_sv_max"}.Select(Function(c) Convert.ToString(fg(row, c))).ToArray())
+                Assert.Equal(1, answer.Seen.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
 End Class

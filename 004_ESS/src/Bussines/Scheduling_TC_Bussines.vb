@@ -91,11 +91,19 @@ Namespace ESS.Bussines
 
         Private Sub Load()
             ds_sukiens.Items.Clear() : ds_sukiens.Rows.Clear()
+            ' With each session, the columns of its class that the planning list shows (scope from the first administrative class the class is open to).
             Dim dt As DataTable = Q("SELECT s.ID, s.ID_lop_tc, l.ID_mon_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, l.So_sv_max, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, " &
                 "s.Thu, s.Tiet, s.So_tiet, s.Ca_hoc, s.ID_phong, p.So_phong, s.ID_cb, gv.Ho_ten, s.Tu_ngay, s.Den_ngay, s.Tu_tuan, s.Den_tuan, s.Loai_tiet, s.Da_xep_lich, " &
-                "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so " &
+                "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so, " &
+                "sl.ID_he, he.Ten_he, sl.Khoa_hoc, sl.ID_khoa, kh.Ten_khoa, cn.ID_nganh, ng.Ten_nganh, sl.ID_chuyen_nganh, cn.Chuyen_nganh, dm.ID_bm AS ID_BM, bm.Bo_mon, bm.ID_khoa AS ID_khoa_quan_ly, " &
+                "l.STT_lop AS idx_lop, m.So_tin_chi AS So_hoc_trinh, m.Ly_thuyet, m.Thuc_hanh, m.Bai_tap, m.Bai_tap_lon, ISNULL(m.Ly_thuyet,0) + ISNULL(m.Thuc_hanh,0) + ISNULL(m.Bai_tap,0) + ISNULL(m.Bai_tap_lon,0) AS Tong_tiet, " &
+                "m.Ky_hieu_lop_tc, l.Ten_lop_hp AS Ten_lop_tc, l.So_sv_min, l.So_tiet_tuan, gv.Ho_ten AS Giao_vien, l.ID_cb2 AS ID_CB2, gv2.Ho_ten AS Giao_vien2, l.ID_cb3 AS ID_CB3, gv3.Ho_ten AS Giao_vien3, " &
+                "p.So_phong AS Phong_hoc, CONCAT(CONVERT(NVARCHAR(10), s.Tu_ngay, 103), ' - ', CONVERT(NVARCHAR(10), s.Den_ngay, 103)) AS Thoi_gian, CONCAT(s.Tu_tuan, ' - ', s.Den_tuan) AS Giai_doan " &
                 "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
-                "LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop, s.ID",
+                "LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb LEFT JOIN PLAN_GiaoVien gv2 ON gv2.ID_cb = l.ID_cb2 LEFT JOIN PLAN_GiaoVien gv3 ON gv3.ID_cb = l.ID_cb3 " &
+                "LEFT JOIN dmBoMon bm ON bm.ID_bm = dm.ID_bm LEFT JOIN STU_Lop sl ON sl.ID_lop = (SELECT MIN(pv.ID_lop) FROM PLAN_PhamViDangKyLop_TC pv WHERE pv.ID_lop_tc = l.ID_lop_tc) " &
+                "LEFT JOIN dmHe he ON he.ID_he = sl.ID_he LEFT JOIN dmKhoa kh ON kh.ID_khoa = sl.ID_khoa LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = sl.ID_chuyen_nganh LEFT JOIN dmNganh ng ON ng.ID_nganh = cn.ID_nganh " &
+                "WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop, s.ID",
                 P("@k", Ky_dang_ky))
             dt.Columns.Add("idx_sk", GetType(Integer))
             For Each r As DataRow In dt.Rows
