@@ -140,17 +140,22 @@ Public Class BusyTimeTests
     End Sub
 
     <Fact>
-    Public Sub KeHoachGiangDayLopTinChi_ListsTheOpenedPeriodsClasses()
+    Public Sub KeHoachGiangDayLopTinChi_ListsTheOpenedPeriodsClasses_AddsOne_PrintsTheNotice_DeletesOne()
         Dim year As Integer = Date.Today.Year + 3
         Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & year & "-" & (year + 1) & "', 1)")
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KG-M1', N'Môn kế hoạch')")
-        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Thuc_hanh) VALUES (" & idMon & ", " & ky & ", 3, 30, 15)")
-        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, So_sv_min, So_sv_max, Huy_lop) VALUES (" & monTc & ", N'KG-M1-01', 20, 60, 0)")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Thuc_hanh, Ky_hieu_lop_tc) VALUES (" & idMon & ", " & ky & ", 3, 30, 15, N'KG-M1')")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, So_sv_min, So_sv_max, Huy_lop) VALUES (" & monTc & ", N'KG-M1-01', 1, 20, 60, 0)")
         Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 2, 1, 3, 1, 15)")
         Try
             Assert.True(Program.SignIn("admin"))
+            Dim tieuDe = NewId("INSERT INTO SYS_BaoCaoTieuDe (UserID, Tieu_de_Ten_truong) VALUES (N'" & gobjUser.UserID & "', N'TRƯỜNG THỬ KG')")
             Using frm As New lorlaVia_KeHoachGiangDay_LopTinCHi(), answer As New ModalForms(
                 Sub(f)
+                    If TypeOf f Is lorlaVia_ThemLopTinChi_KeHoach Then
+                        CType(f, lorlaVia_ThemLopTinChi_KeHoach).txtSo_lop.Text = "1"
+                        CType(f, lorlaVia_ThemLopTinChi_KeHoach).cmdmoThemLop.PerformClick()
+                    End If
                     Dim mo = TryCast(f, lorlaVia_MoHocKyDangKy)
                     If mo Is Nothing Then Return
                     mo.cmbHoc_ky.SelectedValue = 2
@@ -158,18 +163,32 @@ Public Class BusyTimeTests
                     mo.cmbHoc_ky.SelectedValue = 1
                     mo.cmbKy_dang_ky.SelectedValue = ky
                     mo.cmdOpen.PerformClick()
-                End Sub)
+                End Sub, "Yes")
                 frm.Show()
                 frm.cmdMo.PerformClick()
                 frm.btnView.PerformClick()
                 Dim fg = frm.fg
-                Dim row = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop_tc")) = "KG-M1-01")
-                Assert.Equal({"KG-M1", "3", "45", "60"}, {"Ky_hieu", "So_hoc_trinh", "Tong_tiet", "So_sv_max"}.Select(Function(c) Convert.ToString(fg(row, c))).ToArray())
-                Assert.Equal(1, answer.Seen.Count)
+                fg.Row = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop_tc")) = "KG-M1-01")
+                Assert.Equal({"KG-M1", "3", "45", "60"}, {"Ky_hieu", "So_hoc_trinh", "Tong_tiet", "So_sv_max"}.Select(Function(c) Convert.ToString(fg(fg.Row, c))).ToArray())
+                frm.cmdThemLopTinChi.PerformClick()
+                Assert.Equal("KG-M1 (N02)", Connect.ExecuteScalar("SELECT Ten_lop_hp FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc & " AND STT_lop = 2"))
+                frm.cmdPrint_GiayBao.PerformClick()
+                Using preview = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Single()
+                    Dim texts = ModalForms.PreviewTexts(preview)
+                    Assert.Contains("KG-M1-01", texts)
+                    Assert.Contains("TRƯỜNG THỬ KG", texts)
+                    Assert.Contains("GIẤY BÁO GIẢNG DẠY HỌC KỲ 1, NĂM HỌC " & year & "-" & (year + 1), texts)
+                End Using
+                fg.Row = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop_tc")) = "KG-M1-01")
+                frm.cmdXoaLopTinChi.PerformClick()
+                Assert.Contains(answer.Seen, Function(x) x.Contains("xóa lớp tín chỉ thành công"))
             End Using
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & tieuDe)
+            Assert.Equal({"KG-M1 (N02):1"}, Connect.SelectTable("SELECT Ten_lop_hp, STT_lop FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)).ToArray())
         Finally
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE Tieu_de_Ten_truong = N'TRƯỜNG THỬ KG'")
             Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
-            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc)
             Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)

@@ -125,8 +125,7 @@ Friend Class ModalForms
                                     For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso mDone.Add(x)).ToList()
                                         Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
                                         If TypeOf f Is DevExpress.XtraReports.UI.ReportPreviewForm Then
-                                            Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
-                                            Texts.AddRange(report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(b) b.Text))
+                                            Texts.AddRange(PreviewTexts(f))
                                             f.Close()
                                         Else
                                             ' Run outside the tick, so that this timer answers the forms the action opens.
@@ -144,6 +143,12 @@ Friend Class ModalForms
                                 End Sub
         mTimer.Start()
     End Sub
+
+    ''' <summary>The texts on the pages of the report a preview window shows.</summary>
+    Public Shared Function PreviewTexts(f As Form) As IEnumerable(Of String)
+        Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
+        Return report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(b) b.Text).ToList()
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         mTimer.Dispose()
