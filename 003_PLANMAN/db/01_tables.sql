@@ -845,6 +845,11 @@ CREATE TABLE dbo.[PLAN_BoMon] (
 )
 GO
 
+CREATE TABLE dbo.[PLAN_CanBo_CoiThi2_DuKien] (
+    [ID_CB] NVARCHAR(50) NOT NULL PRIMARY KEY
+)
+GO
+
 CREATE TABLE dbo.[PLAN_ChucDanh] (
     [ID_chuc_danh] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [chuc_danh] NVARCHAR(200),
@@ -1060,7 +1065,9 @@ CREATE TABLE dbo.[PLAN_GiaoVien] (
     [Ma_cb] NVARCHAR(200),
     [Ngay_sinh] DATETIME,
     [SDT] NVARCHAR(200),
-    [Thinh_giang] BIT DEFAULT 0
+    [Thinh_giang] BIT DEFAULT 0,
+    [UserGroup] INT,
+    [Email] NVARCHAR(200)
 )
 GO
 
@@ -1296,6 +1303,13 @@ CREATE TABLE dbo.[PLAN_KeHoachTuan] (
     [ID_kh] INT,
     [Tu_ngay] DATETIME,
     [Tuan_thu] INT
+)
+GO
+
+CREATE TABLE dbo.[PLAN_KeHoachTuan_Lock] (
+    [ID_kh_tuan] INT,
+    [UserID] INT,
+    [Lock] BIT DEFAULT 0
 )
 GO
 
