@@ -24,6 +24,7 @@ Public Class BusyTimeTests
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_QuanLyGiaoVienBan(), answer As New Dialogs("Yes")
                 frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 2
                 frm.cmbNam_hoc.SelectedValue = year
                 frm.cmbHoc_ky.SelectedValue = 1
                 Assert.Equal({1, 2}, CType(frm.cmbTuan_thu.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Tuan_thu"))).ToArray())
@@ -56,6 +57,141 @@ Public Class BusyTimeTests
             Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & idKh)
             Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & namHoc & "'")
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LuaChonPhong_GivesBackTheTickedRooms()
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'LP-CS', N'Cơ sở phòng')")
+        Connect.Execute("INSERT INTO dmPhongHoc (So_phong, ID_co_so) VALUES (N'LP-101', " & idCs & "), (N'LP-102', " & idCs & ")")
+        Try
+            Using frm As New lorlaVia_LuaChonPhong()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                Dim rooms = Enumerable.Range(0, view.RowCount).Select(Function(h) CStr(view.GetRowCellValue(h, "So_phong"))).ToList()
+                Assert.Contains("LP-101", rooms)
+                frm.chkAll.Checked = True
+                view.SetRowCellValue(rooms.IndexOf("LP-101"), "Chon", False)
+                frm.btnLuu.PerformClick()
+                Dim ticked = CType(frm.Tag, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("So_phong"))).ToList()
+                Assert.Contains("LP-102", ticked)
+                Assert.DoesNotContain("LP-101", ticked)
+                Assert.Equal(rooms.Count - 1, ticked.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+        End Try
+    End Sub
+
+    ''' <summary>Presses the button of a grid row's button cell, as a click on it does.</summary>
+    Private Shared Sub PressCell(view As DevExpress.XtraGrid.Views.Grid.GridView, handle As Integer, column As DevExpress.XtraGrid.Columns.GridColumn)
+        view.FocusedRowHandle = handle
+        view.FocusedColumn = column
+        view.ShowEditor()
+        view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub LopVaLichBoSungKienThuc_AddsASessionOverThePeriod_MovesItAWeek_AndDeletesIt()
+        Dim year As Integer = Date.Today.Year + 3
+        Dim namHoc As String = year & "-" & (year + 1)
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '2030-07-01', '2030-07-07'), (" &
+                        idKh & ", 2, '2030-07-08', '2030-07-14'), (" & idKh & ", 3, '2030-07-15', '2030-07-21')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & namHoc & "', 1, '2030-07-01', '2030-07-21', 1, 3)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'BS-M1', N'Môn bổ sung')")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & idMon & ", " & ky & ", 2)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'BS-M1-01', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_QuanLyLopVaLichMonBoSungKienThuc(), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = year - 1
+                frm.cmbNamHoc.SelectedValue = year
+                frm.luDot.EditValue = ky
+                Assert.Equal("BS-M1-01", frm.grvDanhSachLop.GetRowCellValue(0, "Ten_lop_hp"))
+                frm.grvDanhSachLop.FocusedRowHandle = 0
+                frm.grvDanhSachLop.SelectRow(0)
+                Dim view = frm.grvDanhSachSuKien
+                PressCell(view, 0, frm.GridColumn22)
+                Assert.Equal({1, 3}, {CInt(view.GetRowCellValue(0, "Tu_tuan")), CInt(view.GetRowCellValue(0, "Den_tuan"))})
+                view.FocusedRowHandle = 0
+                view.SetRowCellValue(0, "Tu_ngay", New Date(2030, 7, 9))
+                Assert.Equal(2, CInt(view.GetRowCellValue(0, "Tu_tuan")))
+                PressCell(view, 0, frm.GridColumn17)
+                Dim row = Connect.SelectTable("SELECT Tu_tuan, Den_tuan, Tu_ngay FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc).Rows(0)
+                Assert.Equal({2, 3}, {CInt(row(0)), CInt(row(1))})
+                Assert.Equal(New Date(2030, 7, 9), CDate(row(2)))
+                PressCell(view, 0, frm.GridColumn23)
+                Assert.Equal(0, CInt(view.GetRowCellValue(0, "ID")))
+                Assert.DoesNotContain(answer.Seen, Function(x) x.StartsWith("Thông báo"))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & idKh)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub KeHoachGiangDayLopTinChi_ListsTheOpenedPeriodsClasses_AddsOne_PrintsTheNotice_DeletesOne()
+        Dim year As Integer = Date.Today.Year + 3
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & year & "-" & (year + 1) & "', 1)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KG-M1', N'Môn kế hoạch')")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Thuc_hanh, Ky_hieu_lop_tc) VALUES (" & idMon & ", " & ky & ", 3, 30, 15, N'KG-M1')")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, So_sv_min, So_sv_max, Huy_lop) VALUES (" & monTc & ", N'KG-M1-01', 1, 20, 60, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 2, 1, 3, 1, 15)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim tieuDe = NewId("INSERT INTO SYS_BaoCaoTieuDe (UserID, Tieu_de_Ten_truong) VALUES (N'" & gobjUser.UserID & "', N'TRƯỜNG THỬ KG')")
+            Using frm As New lorlaVia_KeHoachGiangDay_LopTinCHi(), answer As New ModalForms(
+                Sub(f)
+                    If TypeOf f Is lorlaVia_ThemLopTinChi_KeHoach Then
+                        CType(f, lorlaVia_ThemLopTinChi_KeHoach).txtSo_lop.Text = "1"
+                        CType(f, lorlaVia_ThemLopTinChi_KeHoach).cmdmoThemLop.PerformClick()
+                    End If
+                    Dim mo = TryCast(f, lorlaVia_MoHocKyDangKy)
+                    If mo Is Nothing Then Return
+                    mo.cmbHoc_ky.SelectedValue = 2
+                    mo.cmbNam_hoc.SelectedValue = year
+                    mo.cmbHoc_ky.SelectedValue = 1
+                    mo.cmbKy_dang_ky.SelectedValue = ky
+                    mo.cmdOpen.PerformClick()
+                End Sub, "Yes")
+                frm.Show()
+                frm.cmdMo.PerformClick()
+                frm.btnView.PerformClick()
+                Dim fg = frm.fg
+                fg.Row = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop_tc")) = "KG-M1-01")
+                Assert.Equal({"KG-M1", "3", "45", "60"}, {"Ky_hieu", "So_hoc_trinh", "Tong_tiet", "So_sv_max"}.Select(Function(c) Convert.ToString(fg(fg.Row, c))).ToArray())
+                frm.cmdThemLopTinChi.PerformClick()
+                Assert.Equal("KG-M1 (N02)", Connect.ExecuteScalar("SELECT Ten_lop_hp FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc & " AND STT_lop = 2"))
+                frm.cmdPrint_GiayBao.PerformClick()
+                Using preview = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Single()
+                    Dim texts = ModalForms.PreviewTexts(preview)
+                    Assert.Contains("KG-M1-01", texts)
+                    Assert.Contains("TRƯỜNG THỬ KG", texts)
+                    Assert.Contains("GIẤY BÁO GIẢNG DẠY HỌC KỲ 1, NĂM HỌC " & year & "-" & (year + 1), texts)
+                End Using
+                fg.Row = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop_tc")) = "KG-M1-01")
+                frm.cmdXoaLopTinChi.PerformClick()
+                Assert.Contains(answer.Seen, Function(x) x.Contains("xóa lớp tín chỉ thành công"))
+            End Using
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & tieuDe)
+            Assert.Equal({"KG-M1 (N02):1"}, Connect.SelectTable("SELECT Ten_lop_hp, STT_lop FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)).ToArray())
+        Finally
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE Tieu_de_Ten_truong = N'TRƯỜNG THỬ KG'")
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
     End Sub
 End Class
