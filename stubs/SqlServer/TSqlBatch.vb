@@ -459,7 +459,7 @@ Namespace SqlServerStandIn
             If value Is Nothing OrElse TypeOf value Is DBNull OrElse pgType Is Nothing Then Return value
             Try
                 Select Case True
-                    Case pgType = "integer" : Return Convert.ToInt32(value)
+                    Case pgType = "integer" : Return If(TypeOf value Is String AndAlso CStr(value).Trim() = "", 0, Convert.ToInt32(value))
                     Case pgType = "bigint" : Return Convert.ToInt64(value)
                     Case pgType = "smallint" : Return Convert.ToInt16(value)
                     Case pgType = "boolean" : Return Convert.ToBoolean(value)
