@@ -37,6 +37,68 @@ Public Class ExamOrganisationTests
         End Sub
     End Class
 
+    ''' <summary>The texts on the pages of the report preview the last print button showed (then closed).</summary>
+    Private Shared Function PreviewTexts() As List(Of String)
+        Dim f = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last()
+        Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
+        f.Close()
+        Return report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(b) b.Text).ToList()
+    End Function
+
+    ''' <summary>An exam of a new subject in term 1 of the test year, with one room and three students of one class in it.</summary>
+    Private Shared Function NewExam() As Integer()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT02', N'Môn thi có phòng')")
+        Dim idThi = NewId("INSERT INTO MARK_TochucThi_TC (Hoc_ky, Nam_hoc, ID_mon, Lan_thi, Dot_thi, Ngay_thi, ID_dot_thi, Khoa_hoc) VALUES (1, N'" & NamHoc & "', " & idMon & ", 1, 1, '" & Year & "-12-20', 0, 45)")
+        Dim idPhong = NewId("INSERT INTO MARK_ToChucThiPhong_TC (ID_thi_main, ID_phong, Ten_phong, Dot_thi, Ngay_thi, Tu_tiet, ID_dot_thi_phong) VALUES (" & idThi & ", 0, N'P 1', 1, '" & Year & "-12-20', 0, 0)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc) VALUES (N'TCT-LOP', 45)")
+        For Each sv In {"3|Lê Văn Cường", "1|Nguyễn Văn An", "2|Trần Thị Bình"}
+            Dim p = sv.Split("|"c)
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (N'TCT" & p(0) & "', N'TCT" & p(0) & "', N'" & p(1) & "', '2005-01-0" & p(0) & "')")
+            Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (N'TCT" & p(0) & "', " & idLop & ")")
+            Connect.Execute("INSERT INTO MARK_TochucThiChiTiet_TC (ID_thi, ID_sv, ID_phong_thi) VALUES (" & idThi & ", N'TCT" & p(0) & "', " & idPhong & ")")
+        Next
+        Return {idMon, idThi, idPhong, idLop}
+    End Function
+
+    Private Shared Sub DeleteExam(ids As Integer())
+        Connect.Execute("DELETE FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1))
+        Connect.Execute("DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main = " & ids(1))
+        Connect.Execute("DELETE FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1))
+        Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & ids(3))
+        Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv LIKE N'TCT_'")
+        Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & ids(3))
+        Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & ids(0))
+    End Sub
+
+    <Fact>
+    Public Sub ToChucThiDanhSach_NumbersTheCandidatesOfTheTickedRoom_AndPrintsTheRoomList()
+        Dim ids = NewExam()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiDanhSach()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.grvDanhSach.SelectRow(0)
+                Dim rooms = CType(frm.grcDanhSachPhong.DataSource, DataTable)
+                Assert.Equal(3, CInt(rooms.Rows(0)("So_sv_da_chia")))
+                rooms.Rows(0)("Chon") = True
+                Using m As New Modal(Sub(f) If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick())
+                    frm.btnDanhSoBaoDanh.PerformClick()
+                    Assert.Contains(m.Seen, Function(s) s.Contains("Thành công"))
+                End Using
+                Dim numbers = Connect.SelectTable("SELECT ID_sv, So_bao_danh FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " ORDER BY So_bao_danh")
+                Assert.Equal({"TCT1:001", "TCT2:002", "TCT3:003"}, numbers.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+                frm.btnInDanhSachDuThiTheoPhong.PerformClick()
+                Dim texts = PreviewTexts()
+                Assert.Contains("TCT1", texts)
+                Assert.Contains("003", texts)
+            End Using
+        Finally
+            DeleteExam(ids)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ToChucThiDanhSach_AddsAnExamWithItsNumberedRooms()
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT01', N'Môn thi thử')")
