@@ -100,6 +100,45 @@ Public Class ExamOrganisationTests
     End Sub
 
     <Fact>
+    Public Sub XepLichThiTheoDot_ListsTheRoundsExamRooms_AndADroppedRoomIsSaved()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT03', N'Môn xếp lịch')")
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'TCT-CS', N'Cơ sở thi')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, ID_co_so, Suc_chua) VALUES (N'TCT-101', " & idCs & ", 40)")
+        Dim idDot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay, Lan_thi) VALUES (1, N'" & NamHoc & "', N'9', '" & Year & "-12-15', '" & Year & "-12-20', 1)")
+        Connect.Execute("INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, isGen) VALUES (" & idDot & ", N'" & idMon & "', 1, 0, 1)")
+        Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, So_tin_chi) VALUES (" & idDot & ", " & idMon & ", 1, 0, 3)")
+        Dim idPhongThi = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, So_tiet) VALUES (" & idDot & ", N'" & idMon & "', 1, 0, N'P 1', 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_XepLichThiTheoDot(), m As New Modal(Sub(f) Return)
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = idDot
+                Dim rooms = CType(frm.grcDanhSachPhong.DataSource, DataTable)
+                Assert.Equal("01 Môn xếp lịch - Mã đề 1", rooms.Rows.Cast(Of DataRow)().Single()("Ten_mon"))
+                ' the user drags the room from the room list onto the exam room's room cell
+                Dim room = CType(frm.grcPhongHoc.DataSource, DataTable).Select("ID_phong = " & idPhong)(0)
+                Dim host = frm.grcDanhSachPhong.Controls.OfType(Of DataGridView)().First()
+                Dim col = host.Columns(frm.grvDanhSachPhong.Columns("So_phong").Name)
+                host.FirstDisplayedScrollingColumnIndex = col.Index
+                Dim cell = host.GetCellDisplayRectangle(col.Index, host.Rows.Cast(Of DataGridViewRow)().Last().Index, False)
+                Dim pt = host.PointToScreen(New Point(cell.X + 2, cell.Y + 2))
+                GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSachPhong,
+                    {New DragEventArgs(New DataObject(room), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+            End Using
+            Assert.Equal(idPhong, CInt(Connect.ExecuteScalar("SELECT ID_phong FROM TCT_DotThi_Phong WHERE ID_dot_thi_phong = " & idPhongThi)))
+        Finally
+            For Each t In {"TCT_DotThi_Phong", "TCT_DotThi_Mon", "TCT_DotThi_DuKienMoPhong", "TCT_DotThi"}
+                Connect.Execute("DELETE FROM " & t & " WHERE ID_dot_thi = " & idDot)
+            Next
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ToChucThiDanhSach_AddsAnExamWithItsNumberedRooms()
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT01', N'Môn thi thử')")
         Try
