@@ -652,7 +652,8 @@ CREATE TABLE dbo.[MARK_TochucThiChiTiet_TC] (
     [Nam_hoc_diem] NVARCHAR(200),
     [So_bao_danh] NVARCHAR(50),
     [So_phach] NVARCHAR(50),
-    [Tui_so] NVARCHAR(50)
+    [Tui_so] NVARCHAR(50),
+    [OrderBy] INT
 )
 GO
 

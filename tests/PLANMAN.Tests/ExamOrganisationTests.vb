@@ -139,6 +139,38 @@ Public Class ExamOrganisationTests
     End Sub
 
     <Fact>
+    Public Sub ToChucThiDongTui_BagsTheTickedCandidates_WithCodesFromTheStartNumber()
+        Dim ids = NewExam()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiDongTui()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.grvDanhSach.SelectRow(0)
+                frm.grvDanhSachPhong.SelectRow(0)
+                Assert.Equal(3, CType(frm.grcDanhSachChiTiet.DataSource, DataTable).Rows.Count)
+                Using m As New Modal(Sub(f)
+                                         Dim d = TryCast(f, lorlaVia_ToChucThiDongTui_ChonLoai)
+                                         If d Is Nothing Then Return
+                                         d.txtSophach_tu.Text = "100"
+                                         d.txtTien_to.Text = "A"
+                                         d.txtTui_so_tu.Text = "5"
+                                         d.txtSo_sv_cat.Text = "0"
+                                         d.cmdSave.PerformClick()
+                                     End Sub)
+                    frm.cmdDong_tui.PerformClick()
+                    Assert.Contains(m.Seen, Function(s) s.Contains("thành công"))
+                End Using
+            End Using
+            Dim codes = Connect.SelectTable("SELECT So_phach, Tui_so FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " ORDER BY So_phach")
+            Assert.Equal({"A100:5", "A101:5", "A102:5"}, codes.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+        Finally
+            DeleteExam(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ToChucThiDanhSach_AddsAnExamWithItsNumberedRooms()
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT01', N'Môn thi thử')")
         Try

@@ -1165,6 +1165,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         Public Sub ClearSelection()
+            ' nothing selected: no change, no event
+            If _selRows.Count = 0 AndAlso _selCells.Count = 0 Then Return
             _selRows.Clear()
             _selCells.Clear()
             SelectionChangedInternal(CollectionChangeAction.Refresh, GridControl.InvalidRowHandle)
