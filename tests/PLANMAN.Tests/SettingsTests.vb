@@ -1,0 +1,81 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Parameter screens: a value edited in the grid is written back by the save button; the receipt settings
+' are changed per programme through the row's button.
+<Collection("Program")>
+Public Class SettingsTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ''' <summary>Runs the action on each modal form that opens (once, after it shows), then closes it.</summary>
+    Private Class Modal
+        Implements IDisposable
+        Public ReadOnly Seen As New List(Of String)
+        Private ReadOnly mTimer As New Timer With {.Interval = 50}
+        Private ReadOnly mDone As New HashSet(Of Form)
+        Public Sub New(act As Action(Of Form))
+            AddHandler mTimer.Tick, Sub()
+                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso mDone.Add(x)).ToList()
+                                            Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                            f.BeginInvoke(Sub()
+                                                              act(f)
+                                                              If Not f.IsDisposed Then f.Close()
+                                                          End Sub)
+                                        Next
+                                    End Sub
+            mTimer.Start()
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            mTimer.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>Edits the value of the test's row in the screen's grid and presses the screen's save button.</summary>
+    Private Shared Sub EditAndSave(view As DevExpress.XtraGrid.Views.Grid.GridView, id As Integer, field As String, value As Object, save As Button)
+        view.ExpandAllGroups()
+        Dim h = Enumerable.Range(0, view.DataRowCount).First(Function(r) CInt(view.GetRowCellValue(r, "ID")) = id)
+        view.FocusedRowHandle = h
+        view.SetRowCellValue(h, field, value)
+        Using answer As New Dialogs()
+            save.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ParameterScreens_SaveTheValuesEditedInTheirGrids()
+        Dim tables = {"PLAN_ThamSoTuDong", "Plan_ThamSoDiTruyen", "Plan_ThamSoDanhGiaThichNghi"}
+        Dim ids = tables.Select(Function(t) NewId("INSERT INTO " & t & " (Ten_tham_so, Toan_tu, Gia_tri, isActive) VALUES (N'ST-thử', N'<=', 1, 0)")).ToArray()
+        Dim idDk = NewId("INSERT INTO PLAN_TinhChatDangKy (Ten_loai, Active, Diem_chus) VALUES (N'ST-loại', 0, N'D')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThietLapThamSoTkb()
+                frm.Show()
+                EditAndSave(frm.grvDanhSach, ids(0), "Gia_tri", 2.5, frm.btnCapNhap)
+            End Using
+            Using frm As New lorlaVia_ThietLapThamSoDiTruyen()
+                frm.Show()
+                EditAndSave(frm.grvDanhSach, ids(1), "Gia_tri", 2.5, frm.btnCapNhap)
+            End Using
+            Using frm As New lorlaVia_ThietLapThamSoDanhGiaThichNghi()
+                frm.Show()
+                EditAndSave(frm.grvDanhSach, ids(2), "Gia_tri", 2.5, frm.btnCapNhap)
+            End Using
+            For i As Integer = 0 To 2
+                Assert.Equal(2.5, CDbl(Connect.ExecuteScalar("SELECT Gia_tri FROM " & tables(i) & " WHERE ID = " & ids(i))))
+            Next
+            Using frm As New lorlaVia_ThietLapDieuKienDangKy()
+                frm.Show()
+                EditAndSave(frm.grvDanhSach, idDk, "Diem_chus", "D,F", frm.btnLuu)
+            End Using
+            Assert.Equal("D,F", Connect.ExecuteScalar("SELECT Diem_chus FROM PLAN_TinhChatDangKy WHERE ID = " & idDk))
+        Finally
+            For i As Integer = 0 To 2
+                Connect.Execute("DELETE FROM " & tables(i) & " WHERE ID = " & ids(i))
+            Next
+            Connect.Execute("DELETE FROM PLAN_TinhChatDangKy WHERE ID = " & idDk)
+        End Try
+    End Sub
+End Class
