@@ -45,6 +45,38 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub ThietLapBienLaiDanhSach_ChangesAProgrammesReceiptSettingsThroughItsRowButton()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ biên lai thử')")
+        Connect.Execute("INSERT INTO dmBienLaiThietLap (ID_he, Cho_phep_nop_online, Thu_hoc_phi, Thu_khoan_khac) VALUES (" & idHe & ", 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThietLapBienLaiDanhSach()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).First(Function(r) CInt(view.GetRowCellValue(r, "ID_he")) = idHe)
+                view.FocusedColumn = frm.GridColumn7
+                view.ShowEditor()
+                Using m As New Modal(Sub(f)
+                                         Dim d = TryCast(f, lorlaVia_ThietLapBienLai)
+                                         If d Is Nothing Then Return
+                                         d.chkChoPhepNopOnline.Checked = True
+                                         d.chkThuHocPhi.Checked = True
+                                         d.btnLuu.PerformClick()
+                                     End Sub)
+                    view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+                End Using
+                Assert.True(CBool(view.GetFocusedDataRow()("Cho_phep_nop_online")))
+            End Using
+            Dim row = Connect.SelectTable("SELECT Cho_phep_nop_online, Thu_hoc_phi, Thu_khoan_khac, Log FROM dmBienLaiThietLap WHERE ID_he = " & idHe).Rows(0)
+            Assert.Equal({True, True, False}, {CBool(row(0)), CBool(row(1)), CBool(row(2))})
+            Assert.Equal("admin cập nhật", row("Log"))
+        Finally
+            Connect.Execute("DELETE FROM dmBienLaiThietLap WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ParameterScreens_SaveTheValuesEditedInTheirGrids()
         Dim tables = {"PLAN_ThamSoTuDong", "Plan_ThamSoDiTruyen", "Plan_ThamSoDanhGiaThichNghi"}
         Dim ids = tables.Select(Function(t) NewId("INSERT INTO " & t & " (Ten_tham_so, Toan_tu, Gia_tri, isActive) VALUES (N'ST-thử', N'<=', 1, 0)")).ToArray()
