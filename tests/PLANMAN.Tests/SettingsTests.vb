@@ -10,7 +10,7 @@ Public Class SettingsTests
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
-    ''' <summary>Runs the action on each modal form that opens (once, after it shows), then closes it.</summary>
+    ''' <summary>Runs the action on each modal form that opens (each time it shows), then closes it.</summary>
     Private Class Modal
         Implements IDisposable
         Public ReadOnly Seen As New List(Of String)
@@ -20,6 +20,7 @@ Public Class SettingsTests
             AddHandler mTimer.Tick, Sub()
                                         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso mDone.Add(x)).ToList()
                                             Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                            AddHandler f.FormClosed, Sub() mDone.Remove(f)
                                             f.BeginInvoke(Sub()
                                                               act(f)
                                                               If Not f.IsDisposed Then f.Close()
@@ -72,6 +73,47 @@ Public Class SettingsTests
             Assert.Equal("admin cập nhật", row("Log"))
         Finally
             Connect.Execute("DELETE FROM dmBienLaiThietLap WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThietLapThamSo_DangKyTinChi_DanhSach_AddsARuleForEachCohortOfTheProgramme()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ quy định thử')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa quy định thử')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'2090-2091', 1)")
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Ra_truong) VALUES (N'ST-L46', " & idHe & ", " & idKhoa & ", 46, 0), (N'ST-L47', " & idHe & ", " & idKhoa & ", 47, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach()
+                frm.Show()
+                Dim shown As Integer = 0
+                Using m As New Modal(Sub(f)
+                                         Dim d = TryCast(f, lorlaVia_ThietLapThamSo_DangKyTinChi)
+                                         If d Is Nothing Then Return
+                                         shown += 1
+                                         If shown > 1 Then d.cmdClose.PerformClick() : Return
+                                         d.cmbKy_dang_ky.SelectedValue = ky
+                                         d.cmbID_he.SelectedValue = idHe
+                                         d.cmbID_khoa.SelectedValue = 0
+                                         d.txtSo_tc_min_bt.Text = "10" : d.txtSo_tc_max_bt.Text = "25"
+                                         d.txtSo_tc_min_yeu.Text = "8" : d.txtSo_tc_max_yeu.Text = "14"
+                                         d.dtpTu_ngay1.Value = New Date(2090, 8, 1) : d.dtpTu_ngay1.Checked = True
+                                         d.dtpDen_ngay1.Value = New Date(2090, 8, 15) : d.dtpDen_ngay1.Checked = True
+                                         d.cmdSave.PerformClick()
+                                     End Sub)
+                    frm.cmdAdd.PerformClick()
+                End Using
+                Dim rules = Connect.SelectTable("SELECT Khoa_hoc, So_hoc_trinh_max_bt FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & idHe & " AND Ky_dang_ky = " & ky & " ORDER BY Khoa_hoc")
+                Assert.Equal({"46:25", "47:25"}, rules.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+                Dim shownRows = CType(frm.grvDanhSach.DataSource, DataView).Table.Select("ID_he = " & idHe)
+                Assert.Equal(2, shownRows.Length)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
