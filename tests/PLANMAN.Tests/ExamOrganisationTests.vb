@@ -1,0 +1,203 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Exam organisation: the exam list (lorlaVia_ToChucThiDanhSach) adds an exam with its rooms, numbers the
+' candidates of the ticked rooms and prints their lists; the exam-room chooser, the bagging screen and the
+' exam schedule by round work on exams made here.
+<Collection("Program")>
+Public Class ExamOrganisationTests
+    Private Shared ReadOnly Year As Integer = Date.Now.Year + 5
+    Private Shared ReadOnly NamHoc As String = Year & "-" & (Year + 1)
+
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ''' <summary>Runs the action on each modal form that opens (once), records its labels, then closes it.</summary>
+    Private Class Modal
+        Implements IDisposable
+        Public ReadOnly Seen As New List(Of String)
+        Private ReadOnly mTimer As New Timer With {.Interval = 50}
+        Private ReadOnly mDone As New HashSet(Of Form)
+        Public Sub New(act As Action(Of Form))
+            AddHandler mTimer.Tick, Sub()
+                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso mDone.Add(x)).ToList()
+                                            Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                            f.BeginInvoke(Sub()
+                                                              act(f)
+                                                              If Not f.IsDisposed Then f.Close()
+                                                          End Sub)
+                                        Next
+                                    End Sub
+            mTimer.Start()
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            mTimer.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>The texts on the pages of the report preview the last print button showed (then closed).</summary>
+    Private Shared Function PreviewTexts() As List(Of String)
+        Dim f = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last()
+        Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
+        f.Close()
+        Return report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(b) b.Text).ToList()
+    End Function
+
+    ''' <summary>An exam of a new subject in term 1 of the test year, with one room and three students of one class in it.</summary>
+    Private Shared Function NewExam() As Integer()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT02', N'Môn thi có phòng')")
+        Dim idThi = NewId("INSERT INTO MARK_TochucThi_TC (Hoc_ky, Nam_hoc, ID_mon, Lan_thi, Dot_thi, Ngay_thi, ID_dot_thi, Khoa_hoc) VALUES (1, N'" & NamHoc & "', " & idMon & ", 1, 1, '" & Year & "-12-20', 0, 45)")
+        Dim idPhong = NewId("INSERT INTO MARK_ToChucThiPhong_TC (ID_thi_main, ID_phong, Ten_phong, Dot_thi, Ngay_thi, Tu_tiet, ID_dot_thi_phong) VALUES (" & idThi & ", 0, N'P 1', 1, '" & Year & "-12-20', 0, 0)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc) VALUES (N'TCT-LOP', 45)")
+        For Each sv In {"3|Lê Văn Cường", "1|Nguyễn Văn An", "2|Trần Thị Bình"}
+            Dim p = sv.Split("|"c)
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (N'TCT" & p(0) & "', N'TCT" & p(0) & "', N'" & p(1) & "', '2005-01-0" & p(0) & "')")
+            Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (N'TCT" & p(0) & "', " & idLop & ")")
+            Connect.Execute("INSERT INTO MARK_TochucThiChiTiet_TC (ID_thi, ID_sv, ID_phong_thi) VALUES (" & idThi & ", N'TCT" & p(0) & "', " & idPhong & ")")
+        Next
+        Return {idMon, idThi, idPhong, idLop}
+    End Function
+
+    Private Shared Sub DeleteExam(ids As Integer())
+        Connect.Execute("DELETE FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1))
+        Connect.Execute("DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main = " & ids(1))
+        Connect.Execute("DELETE FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1))
+        Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & ids(3))
+        Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv LIKE N'TCT_'")
+        Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & ids(3))
+        Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & ids(0))
+    End Sub
+
+    <Fact>
+    Public Sub ToChucThiDanhSach_NumbersTheCandidatesOfTheTickedRoom_AndPrintsTheRoomList()
+        Dim ids = NewExam()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiDanhSach()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.grvDanhSach.SelectRow(0)
+                Dim rooms = CType(frm.grcDanhSachPhong.DataSource, DataTable)
+                Assert.Equal(3, CInt(rooms.Rows(0)("So_sv_da_chia")))
+                rooms.Rows(0)("Chon") = True
+                Using m As New Modal(Sub(f) If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick())
+                    frm.btnDanhSoBaoDanh.PerformClick()
+                    Assert.Contains(m.Seen, Function(s) s.Contains("Thành công"))
+                End Using
+                Dim numbers = Connect.SelectTable("SELECT ID_sv, So_bao_danh FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " ORDER BY So_bao_danh")
+                Assert.Equal({"TCT1:001", "TCT2:002", "TCT3:003"}, numbers.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+                frm.btnInDanhSachDuThiTheoPhong.PerformClick()
+                Dim texts = PreviewTexts()
+                Assert.Contains("TCT1", texts)
+                Assert.Contains("003", texts)
+            End Using
+        Finally
+            DeleteExam(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub XepLichThiTheoDot_ListsTheRoundsExamRooms_AndADroppedRoomIsSaved()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT03', N'Môn xếp lịch')")
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'TCT-CS', N'Cơ sở thi')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, ID_co_so, Suc_chua) VALUES (N'TCT-101', " & idCs & ", 40)")
+        Dim idDot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay, Lan_thi) VALUES (1, N'" & NamHoc & "', N'9', '" & Year & "-12-15', '" & Year & "-12-20', 1)")
+        Connect.Execute("INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, isGen) VALUES (" & idDot & ", N'" & idMon & "', 1, 0, 1)")
+        Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, So_tin_chi) VALUES (" & idDot & ", " & idMon & ", 1, 0, 3)")
+        Dim idPhongThi = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, So_tiet) VALUES (" & idDot & ", N'" & idMon & "', 1, 0, N'P 1', 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_XepLichThiTheoDot(), m As New Modal(Sub(f) Return)
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = idDot
+                Dim rooms = CType(frm.grcDanhSachPhong.DataSource, DataTable)
+                Assert.Equal("01 Môn xếp lịch - Mã đề 1", rooms.Rows.Cast(Of DataRow)().Single()("Ten_mon"))
+                ' the user drags the room from the room list onto the exam room's room cell
+                Dim room = CType(frm.grcPhongHoc.DataSource, DataTable).Select("ID_phong = " & idPhong)(0)
+                Dim host = frm.grcDanhSachPhong.Controls.OfType(Of DataGridView)().First()
+                Dim col = host.Columns(frm.grvDanhSachPhong.Columns("So_phong").Name)
+                host.FirstDisplayedScrollingColumnIndex = col.Index
+                Dim cell = host.GetCellDisplayRectangle(col.Index, host.Rows.Cast(Of DataGridViewRow)().Last().Index, False)
+                Dim pt = host.PointToScreen(New Point(cell.X + 2, cell.Y + 2))
+                GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSachPhong,
+                    {New DragEventArgs(New DataObject(room), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+            End Using
+            Assert.Equal(idPhong, CInt(Connect.ExecuteScalar("SELECT ID_phong FROM TCT_DotThi_Phong WHERE ID_dot_thi_phong = " & idPhongThi)))
+        Finally
+            For Each t In {"TCT_DotThi_Phong", "TCT_DotThi_Mon", "TCT_DotThi_DuKienMoPhong", "TCT_DotThi"}
+                Connect.Execute("DELETE FROM " & t & " WHERE ID_dot_thi = " & idDot)
+            Next
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ToChucThiDongTui_BagsTheTickedCandidates_WithCodesFromTheStartNumber()
+        Dim ids = NewExam()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiDongTui()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.grvDanhSach.SelectRow(0)
+                frm.grvDanhSachPhong.SelectRow(0)
+                Assert.Equal(3, CType(frm.grcDanhSachChiTiet.DataSource, DataTable).Rows.Count)
+                Using m As New Modal(Sub(f)
+                                         Dim d = TryCast(f, lorlaVia_ToChucThiDongTui_ChonLoai)
+                                         If d Is Nothing Then Return
+                                         d.txtSophach_tu.Text = "100"
+                                         d.txtTien_to.Text = "A"
+                                         d.txtTui_so_tu.Text = "5"
+                                         d.txtSo_sv_cat.Text = "0"
+                                         d.cmdSave.PerformClick()
+                                     End Sub)
+                    frm.cmdDong_tui.PerformClick()
+                    Assert.Contains(m.Seen, Function(s) s.Contains("thành công"))
+                End Using
+            End Using
+            Dim codes = Connect.SelectTable("SELECT So_phach, Tui_so FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " ORDER BY So_phach")
+            Assert.Equal({"A100:5", "A101:5", "A102:5"}, codes.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+        Finally
+            DeleteExam(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ToChucThiDanhSach_AddsAnExamWithItsNumberedRooms()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT01', N'Môn thi thử')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiDanhSach()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                Using m As New Modal(Sub(f)
+                                         Dim d = TryCast(f, lorlaVia_ToChucThiAddEdit)
+                                         If d Is Nothing Then Return
+                                         d.luMon.EditValue = idMon
+                                         d.txtSoPhong.Value = 2
+                                         d.btnLuu.PerformClick()
+                                     End Sub)
+                    frm.btnThemToChucThi.PerformClick()
+                End Using
+                Dim rows = CType(frm.grcDanhSach.DataSource, DataTable)
+                Assert.Equal(1, rows.Rows.Count)
+                Assert.Equal("Môn thi thử", rows.Rows(0)("Ten_mon"))
+            End Using
+            Dim rooms = Connect.SelectTable("SELECT p.Ten_phong FROM MARK_ToChucThiPhong_TC p JOIN MARK_TochucThi_TC t ON t.ID_thi = p.ID_thi_main WHERE t.ID_mon = " & idMon & " AND t.Hoc_ky = 1 AND t.Nam_hoc = N'" & NamHoc & "' ORDER BY 1")
+            Assert.Equal({"P 1", "P 2"}, rooms.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
+        Finally
+            Connect.Execute("DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main IN (SELECT ID_thi FROM MARK_TochucThi_TC WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM MARK_TochucThi_TC WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+        End Try
+    End Sub
+End Class

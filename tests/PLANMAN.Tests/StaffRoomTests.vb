@@ -1,0 +1,196 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Lecturers and rooms: their list screens add, edit, delete and print them.
+<Collection("Program")>
+Public Class StaffRoomTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    Private Shared Sub Press(f As Form, text As String)
+        f.Controls.OfType(Of Button)().First(Function(b) b.Text = text).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub GiaoVienList_AddsEditsPrintsAndDeletesALecturer()
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn GV thử')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Dim name As String = "Nguyễn Văn Thử"
+            Using frm As New frmGiaoVienList(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmGiaoVien Then
+                                                           Dim boxes = d.Controls.OfType(Of TextBox)().ToList()
+                                                           boxes(0).Text = "GV-THU-1"
+                                                           boxes(1).Text = name
+                                                           CType(d, frmGiaoVien).cmbBoMon.SelectedValue = idBm
+                                                           Press(d, "Lưu")
+                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Yes") Then
+                                                           Press(d, "Yes")
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.btnThemGv.PerformClick()
+                Dim view = frm.grvDanhSachGiaoVien
+                Dim row = Function() Enumerable.Range(0, view.RowCount).Where(Function(i) CStr(view.GetRowCellValue(i, "Ma_cb")) = "GV-THU-1").ToList()
+                Assert.Equal(idBm, CInt(view.GetRowCellValue(row()(0), "ID_bm")))
+                view.FocusedRowHandle = row()(0)
+                name = "Nguyễn Văn Sửa"
+                frm.btnSuaGv.PerformClick()
+                Assert.Equal(name, view.GetRowCellValue(row()(0), "Ho_ten"))
+                frm.btnIn.PerformClick()
+                Assert.Contains(name, PlanTests.PreviewTexts())
+                view.FocusedRowHandle = row()(0)
+                frm.btnXoaGv.PerformClick()
+                Assert.Empty(row())
+            End Using
+            Assert.Equal(6, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_GiaoVien WHERE Ma_cb = N'GV-THU-1'")))
+        Finally
+            Connect.Execute("DELETE FROM dmBoMonGiangVien WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE Ma_cb = N'GV-THU-1'")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PhongHocDanhSach_AddsARoomOnTheChosenFloor_AndDeletesTheTickedOne()
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'PH-CS', N'Cơ sở phòng thử')")
+        Dim idNha = NewId("INSERT INTO dmToaNha (ID_co_so, Ma_nha, Ten_nha) VALUES (" & idCs & ", N'PH-N', N'Nhà thử')")
+        Dim idTang = NewId("INSERT INTO dmTang (Ma_tang, Ten_tang) VALUES (N'PH-T', N'Tầng thử')")
+        Connect.Execute("INSERT INTO dmPhongHoc (ID_co_so, ID_nha, ID_tang, So_phong, Suc_chua) VALUES (" & idCs & ", " & idNha & ", " & idTang & ", N'PH-101', 40)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhongHocDanhSach(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmPhongHoc Then
+                                                           d.Controls.OfType(Of TextBox)().First().Text = "PH-102"
+                                                           Press(d, "Lưu")
+                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Yes") Then
+                                                           Press(d, "Yes")
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                Dim tree = frm.TrvPhongHoc.trvPhong
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().SelectMany(Function(c) c.Nodes.Cast(Of TreeNode)()).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).
+                    Single(Function(t) CStr(t.Tag) = idCs & "#" & idNha & "#" & idTang)
+                Dim view = frm.grvDanhSach
+                Dim rooms = Function() Enumerable.Range(0, view.DataRowCount).Select(Function(i) CStr(view.GetRowCellValue(i, "So_phong"))).ToList()
+                Assert.Equal({"PH-101"}, rooms())
+                view.FocusedRowHandle = 0
+                frm.btnThemPhong.PerformClick()
+                Assert.Equal({"PH-101", "PH-102"}, rooms())
+                view.SetRowCellValue(1, "Chon", True)
+                frm.btnXoaPhong.PerformClick()
+                Assert.Equal({"PH-101"}, rooms())
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM dmPhongHoc WHERE So_phong = N'PH-102'")))
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmTang WHERE ID_TANG = " & idTang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & idNha)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+        End Try
+    End Sub
+
+    ' A lecturer dropped on a subject plan of the chosen term is saved as the plan's lecturer.
+    <Fact>
+    Public Sub PhanGiaoVien_SavesTheLecturerGivenToASubjectPlan()
+        Const namHoc As String = "2096-2097"
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'PG-LOP1', 96, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'PG-M1', N'Môn phân giảng')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30)")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'PG-CB1', N'PG-CB1', N'Giảng viên phân', 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhanGiaoVien(), answer = PlanTests.OnModal(seen)
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                Dim fg = frm.fgLop
+                Dim r = Enumerable.Range(1, fg.Rows.Count - 1).Single(Function(i) CInt(fg(i, "ID_kh_mon")) = idKhMon)
+                fg(r, "ID_cb") = "PG-CB1"
+                fg(r, "Ho_ten") = "Giảng viên phân"
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: Đã lưu thành công !"}, seen)
+            Assert.Equal("PG-CB1", Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'PG-CB1'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
+    ' Automatic theory-room assignment for a shift gives a class the largest free room that holds it; Save keeps it.
+    <Fact>
+    Public Sub PhanPhongHocLyThuyet_GivesEachClassOfTheShiftARoomThatHoldsIt()
+        Dim rooms = {NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'PL-NHO', 20)"), NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'PL-LON', 50)")}
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, Ra_truong) VALUES (N'PL-LOP1', 30, 1, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhanPhongHocLyThuyet(), answer = PlanTests.OnModal(seen)
+                frm.Show()
+                frm.cmbCa_hoc.SelectedIndex = 1
+                frm.cmdPhanphongTuDong.PerformClick()
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: Đã phân phòng tự động xong", "Thông báo: Đã lưu thành công "}, seen)
+            Assert.Equal(rooms(1), CInt(Connect.ExecuteScalar("SELECT ID_phong FROM STU_Lop WHERE ID_lop = " & idLop)))
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong IN (" & rooms(0) & ", " & rooms(1) & ")")
+        End Try
+    End Sub
+
+    ' A lecturer's teaching hours of a term: the periods of the credit-class sessions over their weeks, and those times the
+    ' subject's coefficient, printed per department.
+    <Fact>
+    Public Sub ThongKeGioGiang_PrintsALecturersPeriodsOfTheTerm()
+        Const namHoc As String = "2086-2087"
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn giờ giảng')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'GG-CB1', N'GG-CB1', N'Giảng viên giờ giảng', " & idBm & ", 1)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GG-M1', N'Môn giờ giảng')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & namHoc & "', 1)")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, He_so) VALUES (" & ky & ", " & idMon & ", 1.5)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'GG-M1-01', 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, ID_cb, So_tiet, Tu_tuan, Den_tuan, Thu) VALUES (" & lopTc & ", N'GG-CB1', 3, 1, 10, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmThongKeGioGiang(), answer = PlanTests.OnModal(seen)
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbID_bm.SelectedValue = idBm
+                frm.cmdThongKe_GioGiang.PerformClick()
+                Dim texts = PlanTests.PreviewTexts()
+                Assert.Contains("Giảng viên giờ giảng", texts)
+                Assert.Contains("GG-M1-01", texts)
+                Assert.Contains(texts, Function(t) t = "30" OrElse t = "30.00")
+                Assert.Contains(texts, Function(t) t = "45" OrElse t = "45.00")
+            End Using
+            Assert.Empty(seen)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'GG-CB1'")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,186 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Timetable screens of the credit system: the term's credit classes and their sessions as the screens list them.
+<Collection("Program")>
+Public Class TimetableScreenTests
+    Private Shared Function Ins(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' A registration period (term 1 of the plan's year, weeks 1-2) with one credit class of the plan's class placed on Tuesday,
+    ' periods 1-3, in a room; returns period, subject, subject of the period, credit class, room.
+    Friend Shared Function MakeCreditClass(ids As Integer()) As Integer()
+        Dim y = ids(5)
+        Dim ky = Ins("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (1, N'" & y & "-" & (y + 1) & "', 1, 1, 2, " & y & ", " & y & ", '" & y & "-09-03', '" & y & "-09-16')")
+        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-TC', N'Môn tín chỉ TKB')")
+        Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & ky & ", " & mon & ", N'TKB-TC')")
+        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc & ", N'TKB-TC.1', N'" & ids(4) & "', 1, 0, 0, 0)")
+        Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-TKB')")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & ltc & ", 1, 0, 3, 1, 2, " & y & ", " & y & ", " & ph & ", '" & y & "-09-04', '" & y & "-09-11')")
+        Return {ky, mon, mtc, ltc, ph}
+    End Function
+
+    Friend Shared Sub DropCreditClass(tc As Integer())
+        Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))
+        Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc(3))
+        Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & tc(2))
+        Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & tc(1))
+        Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & tc(4))
+        Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & tc(0))
+    End Sub
+
+    <Fact>
+    Public Sub XepThoiKhoaBieuTinChi_ListsTheCreditClassesWithTheirSessionsByDay()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXepThoiKhoaBieuTinChiVALLALIN(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = 2030
+                frm.cmbHocKy.SelectedValue = 1
+                frm.luDot.EditValue = tc(0)
+                frm.cmbTuanThu.SelectedValue = ids(1)
+                frm.btnReload.PerformClick()
+                Dim v = frm.bgrvDanhSach
+                Dim h = Enumerable.Range(0, v.RowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
+                Assert.Equal("TKB-TC.1" & vbCrLf & "Tiết: 1-3(Tuần:1-2)" & vbCrLf & "P: P-TKB", v.GetRowCellValue(h, "Thu_1"))
+                Assert.Equal(DBNull.Value, v.GetRowCellValue(h, "Thu_0"))
+                Assert.Equal("TKB-L1", v.GetRowCellValue(h, "Ten_lop"))
+                Assert.Equal("Đã xếp 1/1", frm.lbSoSukien.Text)
+                frm.printToanTruong.PerformClick()
+                Dim texts = TimetableGridTests.ReportTexts()
+                Assert.Contains("THỜI KHÓA BIỂU TOÀN TRƯỜNG HỌC KỲ 01 NĂM HỌC 2030-2031", texts)
+                Assert.Equal({"Môn tín chỉ TKB", "TKB-TC", "TKB-TC.1"}, texts.SkipWhile(Function(t) t <> "Môn tín chỉ TKB").Where(Function(t) t <> "").Take(3))
+                Assert.Contains("Thứ 3, tiết 1-3", texts)
+                Assert.Contains("P-TKB", texts)
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub XemThoiKhoaBieuTheoSinhVien_ListsTheStudentsSessionsWithTheirPeriodsAndWeeks()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Const sv As String = "00000000-0000-0000-0000-00000000b001"
+        Dim cn = Ins("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành TKB')")
+        Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & sv & "', N'SV-TKB', N'Sinh viên TKB')")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & ids(4) & ", 0)")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'" & sv & "', " & tc(3) & ", 1, 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXemThoiKhoaBieuTheoSinhVien(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = "2030-2031"
+                frm.cmbHocKy.SelectedValue = 1
+                frm.cmbDot.SelectedValue = 1
+                frm.txtMa_sv.Text = "SV-TKB"
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.txtMa_sv, {New KeyPressEventArgs(ChrW(13))})
+                Assert.Equal("Sinh viên TKB - Lớp: TKB-L1 - CN: Chuyên ngành TKB", frm.lbThongTin.Text)
+                Dim v = frm.BandedGridView1
+                Assert.Equal(1, v.DataRowCount)
+                Assert.Equal({"TKB-TC", "TKB-TC.1", "3", "1", "3", "P-TKB", "12"}, {"Ky_hieu", "Ten_lop_hp", "Thu", "Tiet", "So_tiet", "So_phong", "Tuans"}.Select(Function(c) CStr(v.GetRowCellValue(0, c))))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & sv & "'")
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'" & sv & "'")
+            Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'" & sv & "'")
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub XepThoiKhoaBieuDonGian_ListsTheLevelsCreditClassesWithTheirPeriodsAndRoomsByDay()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXepThoiKhoaBieu_DonGian(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.luDot.EditValue = tc(0)
+                frm.luID_he.EditValue = ids(3)
+                Dim v = frm.bgrvDanhSach
+                Assert.Equal(1, v.DataRowCount)
+                Assert.Equal({"TKB-TC", "TKB-TC.1", "1-3,P-TKB", ""}, {"Ky_hieu", "Ten_lop_tc", "Thu_1", "Thu_2"}.Select(Function(c) v.GetRowCellValue(0, c).ToString()))
+                Assert.Equal(New Date(2030, 9, 4), v.GetRowCellValue(0, "Tu_ngay"))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub MoLopVaPhanPhong_ListsThePeriodsCreditClasses()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmMoLopVaPhanPhong(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                Application.DoEvents()
+                frm.cmbNamHoc.SelectedValue = 2030
+                frm.cmbHocKy.SelectedValue = 1
+                frm.luDot.EditValue = tc(0)
+                frm.btnReload.PerformClick()
+                Dim v = frm.bgrvDanhSach
+                Dim h = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
+                Assert.Equal({"TKB-TC", "Môn tín chỉ TKB", "TKB-TC.1", "P-TKB", "1", "2"}, {"Ky_hieu", "Ten_mon", "Ten_lop_tc", "Ten_phong", "Tu_tuan", "Den_tuan"}.Select(Function(c) v.GetRowCellValue(h, c).ToString()))
+                Assert.Empty(answer.Seen)
+                v.SetRowCellValue(h, "Chon", True)
+                frm.btnThoiKhoaBieuLopTinChi.PerformClick()
+                Dim texts = TimetableGridTests.ReportTexts()
+                Assert.Contains("TKB-TC.1", texts)
+                Assert.Contains("Thứ 3(T1-3)", texts)
+                Assert.Contains("P-TKB", texts)
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub XemLichGiangTuanThu_ListsTheTeachingUnitsOfTheDayInTheWeeks_InTheirSessionsRoom()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Const gv As String = "00000000-0000-0000-0000-00000000b0c1"
+        Dim sk = CInt(Connect.ExecuteScalar("SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3)))
+        Dim bai = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai (ID_lop_tc, Ten_bai) VALUES (" & tc(3) & ", N'Bài mở đầu')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'GV-TKB', N'Giảng viên TKB', 1)")
+        For w As Integer = 1 To 2
+            Connect.Execute("INSERT INTO PLAN_SuKienTinChi_TC_KhauBai (ID_su_kien, Tuan_thu, ID_cb, ID_khau_bai, So_tiet_lt, So_tiet_th, ID_phong_lich_giang) VALUES (" & sk & ", " & w & ", N'" & gv & "', " & bai & ", 3, 0, 0)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_Xem_LichGiang_TuanThu(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = 2030
+                frm.cmbTu_tuan.SelectedValue = ids(1)
+                frm.cmbDen_tuan.SelectedValue = ids(2)
+                frm.cmbThu.SelectedIndex = 1
+                frm.btnLoad_data.PerformClick()
+                Dim g = frm.grdDanhSachLop
+                Assert.Equal(2, g.Rows.Count)
+                For i As Integer = 0 To 1
+                    Assert.Equal({"TKB-TC.1", "Giảng viên TKB", CStr(i + 1), "3", "1", "3", "P-TKB", "Bài mở đầu"}, {frm.Ten_lop_hp, frm.Ho_ten1, frm.colTu_tuan, frm.colThu, frm.Tu_tiet, frm.So_tiet, frm.So_phong, frm.Ten_bai}.Select(Function(c) CStr(g.Rows(i).Cells(c.Index).Value)))
+                Next
+                frm.cmbThu.SelectedIndex = 2
+                frm.btnLoad_data.PerformClick()
+                Assert.Equal(0, frm.grdDanhSachLop.Rows.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SuKienTinChi_TC_KhauBai WHERE ID_su_kien = " & sk)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai WHERE ID = " & bai)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+End Class
