@@ -12,7 +12,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
 
             dt = _DaoTao.He_dao_tao()
             FillCombo(cmbID_he, dt)
-            If (cmbID_he IsNot Nothing) Then
+            If (cmbID_he.Items.Count > 0) Then
                 cmbID_he.SelectedIndex = 0
             End If
 

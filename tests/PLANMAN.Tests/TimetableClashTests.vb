@@ -51,9 +51,9 @@ Public Class TimetableClashTests
         frm.Show()
         Using answer As New Dialogs("Chọn")
             frm.Open_KeHoachKy.PerformClick()
+            frm.grvHocPhanTC.FocusedRowHandle = 0
+            frm.grvHocPhanTC.SelectRow(0)
         End Using
-        frm.grvHocPhanTC.FocusedRowHandle = 0
-        frm.grvHocPhanTC.SelectRow(0)
         Return frm
     End Function
 
@@ -134,6 +134,43 @@ Public Class TimetableClashTests
             End Using
             Dim r = Connect.SelectTable("SELECT Ten_lop_hp, So_sv_max, Cho_trong FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("A")).Rows(0)
             Assert.Equal({"TC-A", "55", "55"}, {CStr(r(0)), CStr(r(1)), CStr(r(2))})
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClearingRooms_EmptiesTheRoomOfTheTickedSessionsOnly()
+        Dim k = MakePeriod()
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_phong = " & k("phong") & " WHERE ID = " & k("skA"))
+        Try
+            Using frm = OpenPeriod(), answer As New Dialogs("OK")
+                Dim v = frm.grvLopTinChiLT_List
+                v.SetRowCellValue(1, "Chon", 1)
+                v.FocusedRowHandle = 1
+                frm.cmdXoa_ESSPHLT.PerformClick()
+                Assert.Empty(answer.Seen)
+            End Using
+            Dim rooms = Connect.SelectTable("SELECT ID, ID_phong FROM PLAN_SukiensTinChi_TC WHERE ID IN (" & k("skA") & ", " & k("skB") & ") ORDER BY ID").Rows
+            Assert.Equal(k("phong"), CInt(rooms(0)("ID_phong")))
+            Assert.True(IsDBNull(rooms(1)("ID_phong")))
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrintedTimetable_ListsEachSessionWithItsClassDayPeriodsAndRoom()
+        Dim k = MakePeriod()
+        Try
+            Using frm = OpenPeriod(), answer As New Dialogs()
+                frm.InThờiKhóaBiểuToolStripMenuItem.PerformClick()
+                Assert.Single(answer.Seen)
+                ' The rows the menu prints: one per session of the period's subjects.
+                Dim tb = frm.InBaoCao_TKB_TinChi(1, "2099-2100", 0)
+                Assert.Equal({"TC-M(N1)||", "TC-M(N1)|Thứ 5(1-3)|TC-P1", "TC-M(N2)|Thứ 3(1-3)|TC-P1"},
+                             tb.Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_lop_tc") & "|" & r("Thoi_gian") & "|" & r("Phong_hoc")).ToArray())
+            End Using
         Finally
             Remove(k)
         End Try

@@ -301,6 +301,8 @@ Namespace ESS.Bussines
 
         ' The sessions as the class grids show them: day from 2 (Thu), periods from 1 (Tu_tiet..Den_tiet), shift as CaID, none = empty; no room / lecturer = 0.
         Private Shared Function Luoi(dt As DataTable) As DataTable
+            ' Their handlers test the tick as Chon = 1.
+            If dt.Columns.Contains("Chon") Then dt.Columns.Remove("Chon")
             For Each c In {"Chon", "CaID", "Tu_tiet", "Den_tiet"}
                 dt.Columns.Add(c, GetType(Integer))
             Next
