@@ -161,6 +161,10 @@ Public Class TimetableGridTests
         Dim ids = MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
         Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_ngay = '2030-09-06' WHERE ID_lop_tc = " & tc(3))
+        Dim khoa = CInt(Connect.ExecuteScalar("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa TKB') SELECT @@IDENTITY"))
+        Dim bm = CInt(Connect.ExecuteScalar("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn TKB', " & khoa & ") SELECT @@IDENTITY"))
+        Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE ID_mon = " & tc(1))
+        Dim tieuDe = CInt(Connect.ExecuteScalar("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_Ten_truong) VALUES (N'TRƯỜNG TKB') SELECT @@IDENTITY"))
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_ThoiKhoaBieuMain()
@@ -182,8 +186,17 @@ Public Class TimetableGridTests
                 Assert.Equal(DBNull.Value, fg(r, week(2)))
                 Assert.Equal("Lớp sinh hoạt", fg(1, week(2) + 1))
                 Assert.Equal("TKB-L1", fg(r, week(2) + 1))
+                frm.cmdIn.PerformClick()
+                Dim texts = ReportTexts()
+                Assert.Contains(texts, Function(t) t.Contains("THỜI KHÓA BIỂU HỌC KỲ 1, NĂM HỌC 2030-2031"))
+                Assert.Contains("TKB-TC.1", texts)
+                Assert.Contains("Thứ 3(T1-3)", texts)
+                Assert.Contains("Khoa TKB", texts)
             End Using
         Finally
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & tieuDe)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & bm)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & khoa)
             TimetableScreenTests.DropCreditClass(tc)
             DropPlan(ids)
         End Try
