@@ -31,7 +31,7 @@ Public Class TimetableGridTests
     End Function
 
     <Fact>
-    Public Sub LichNgoaiKhoaLop_ShowsTheClassEventsByDayPeriodAndWeek_AndAddsTheSelectedCells()
+    Public Sub LichNgoaiKhoaLop_ShowsTheClassEventsByDayPeriodAndWeek_AddsAndDeletesTheSelectedCells()
         Dim ids = MakePlan()
         Connect.Execute("INSERT INTO PLAN_SuKienKhacLopTinChi_TC (ID_lop, ID_kh, Tuan_thu, Ngay, Tu_tiet, Den_tiet, Noi_dung) VALUES (" & ids(4) & ", " & ids(0) & ", 2, '2091-09-12', 2, 3, N'Sinh hoạt lớp')")
         Try
@@ -65,7 +65,14 @@ Public Class TimetableGridTests
                     frm.cmdKeHoach.PerformClick()
                 End Using
                 Assert.Equal(CObj("Chào cờ"), fg(RowOf(fg, 2, 3), fg.Cols.IndexOf("T." & ids(1))))
+                ' and deletes the Wednesday event of week 2 by selecting one of its periods
+                fg.Select(RowOf(fg, 4, 4), w2)
+                Using answer As New Dialogs("Yes")
+                    frm.cmdDelete.PerformClick()
+                End Using
+                Assert.Equal(DBNull.Value, fg(RowOf(fg, 4, 3), w2))
             End Using
+            Assert.Equal(0, Connect.SelectTable("SELECT ID FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_lop = " & ids(4) & " AND Noi_dung = N'Sinh hoạt lớp'").Rows.Count)
             Dim added = Connect.SelectTable("SELECT Ngay, Tu_tiet, Den_tiet FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_lop = " & ids(4) & " AND Noi_dung = N'Chào cờ'")
             Assert.Equal(1, added.Rows.Count)
             Assert.Equal(New Date(2091, 9, 3), CDate(added.Rows(0)("Ngay")))
