@@ -73,6 +73,7 @@ Namespace ESS.Bussines
 
         Public Sub Delete_GiangVien(ID_cb As String)
             X("DELETE FROM PLAN_GiaoVienMonDay WHERE ID_cb = @c", P("@c", ID_cb))
+            X("DELETE FROM dmBoMonGiangVien WHERE ID_cb = @c", P("@c", ID_cb))
             X("DELETE FROM PLAN_GiaoVien WHERE ID_cb = @c", P("@c", ID_cb))
         End Sub
     End Class
@@ -92,9 +93,9 @@ Namespace ESS.Bussines
     End Class
 
     Public Class BoMonGiangVIen_BLL
-        ' Puts the lecturer in the department.
+        ' Puts the lecturer in the department (the link dmBoMonGiangVien that the lecturer list joins).
         Public Sub Insert_BoMonGiangVien(o As BoMonGiangVien)
-            X("UPDATE PLAN_GiaoVien SET ID_bm = @b WHERE ID_cb = @c", P("@b", o.ID_bm), P("@c", o.ID_cb))
+            X("INSERT INTO dmBoMonGiangVien (ID_bm, ID_cb) VALUES (@b, @c)", P("@b", o.ID_bm), P("@c", o.ID_cb))
         End Sub
     End Class
 
@@ -155,8 +156,10 @@ Namespace ESS.Bussines
 
         Public Function Danh_sach_sinh_vien() As DataTable
             Dim ps As New List(Of SqlParameter)
-            Return Q("SELECT ds.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, hs.ID_gioi_tinh, ds.ID_lop, l.Ten_lop, l.ID_he, l.ID_khoa, l.Khoa_hoc, l.ID_chuyen_nganh, ds.ID_dt_sv, ds.Trang_thai " &
+            Return Q("SELECT ds.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, hs.ID_gioi_tinh, ds.ID_lop, l.Ten_lop, l.ID_he, l.ID_khoa, l.Khoa_hoc, l.ID_chuyen_nganh, ds.ID_dt_sv, ds.Trang_thai, " &
+                     "ISNULL(ds.ID_dt_sv, ISNULL(l.ID_dt, 0)) AS ID_dt, CAST(0 AS BIT) AS Chon, ISNULL(hk.Ten_he, '') AS Ten_he_khac, ISNULL(nk.Ten_nganh, '') AS Ten_nganh_khac " &
                      "FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop l ON l.ID_lop = ds.ID_lop " &
+                     "LEFT JOIN dmHe hk ON hk.ID_he = hs.ID_he_khac LEFT JOIN dmNganh nk ON nk.ID_nganh = hs.ID_nganh_khac " &
                      "WHERE ds.Trang_thai = 0 AND ds.ID_lop IN (" & InList("lop", mID_lops, ps) & ") ORDER BY l.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
     End Class

@@ -1,0 +1,155 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Parameter screens: a value edited in the grid is written back by the save button; the receipt settings
+' are changed per programme through the row's button.
+<Collection("Program")>
+Public Class SettingsTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ''' <summary>Runs the action on each modal form that opens (each time it shows), then closes it.</summary>
+    Private Class Modal
+        Implements IDisposable
+        Public ReadOnly Seen As New List(Of String)
+        Private ReadOnly mTimer As New Timer With {.Interval = 50}
+        Private ReadOnly mDone As New HashSet(Of Form)
+        Public Sub New(act As Action(Of Form))
+            AddHandler mTimer.Tick, Sub()
+                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso mDone.Add(x)).ToList()
+                                            Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                            AddHandler f.FormClosed, Sub() mDone.Remove(f)
+                                            f.BeginInvoke(Sub()
+                                                              act(f)
+                                                              If Not f.IsDisposed Then f.Close()
+                                                          End Sub)
+                                        Next
+                                    End Sub
+            mTimer.Start()
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            mTimer.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>Edits the value of the test's row in the screen's grid and presses the screen's save button.</summary>
+    Private Shared Sub EditAndSave(view As DevExpress.XtraGrid.Views.Grid.GridView, id As Integer, field As String, value As Object, save As Button)
+        view.ExpandAllGroups()
+        Dim h = Enumerable.Range(0, view.DataRowCount).First(Function(r) CInt(view.GetRowCellValue(r, "ID")) = id)
+        view.FocusedRowHandle = h
+        view.SetRowCellValue(h, field, value)
+        Using answer As New Dialogs()
+            save.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ThietLapBienLaiDanhSach_ChangesAProgrammesReceiptSettingsThroughItsRowButton()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ biên lai thử')")
+        Connect.Execute("INSERT INTO dmBienLaiThietLap (ID_he, Cho_phep_nop_online, Thu_hoc_phi, Thu_khoan_khac) VALUES (" & idHe & ", 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThietLapBienLaiDanhSach()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).First(Function(r) CInt(view.GetRowCellValue(r, "ID_he")) = idHe)
+                view.FocusedColumn = frm.GridColumn7
+                view.ShowEditor()
+                Using m As New Modal(Sub(f)
+                                         Dim d = TryCast(f, lorlaVia_ThietLapBienLai)
+                                         If d Is Nothing Then Return
+                                         d.chkChoPhepNopOnline.Checked = True
+                                         d.chkThuHocPhi.Checked = True
+                                         d.btnLuu.PerformClick()
+                                     End Sub)
+                    view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+                End Using
+                Assert.True(CBool(view.GetFocusedDataRow()("Cho_phep_nop_online")))
+            End Using
+            Dim row = Connect.SelectTable("SELECT Cho_phep_nop_online, Thu_hoc_phi, Thu_khoan_khac, Log FROM dmBienLaiThietLap WHERE ID_he = " & idHe).Rows(0)
+            Assert.Equal({True, True, False}, {CBool(row(0)), CBool(row(1)), CBool(row(2))})
+            Assert.Equal("admin cập nhật", row("Log"))
+        Finally
+            Connect.Execute("DELETE FROM dmBienLaiThietLap WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThietLapThamSo_DangKyTinChi_DanhSach_AddsARuleForEachCohortOfTheProgramme()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ quy định thử')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa quy định thử')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'2090-2091', 1)")
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Ra_truong) VALUES (N'ST-L46', " & idHe & ", " & idKhoa & ", 46, 0), (N'ST-L47', " & idHe & ", " & idKhoa & ", 47, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach()
+                frm.Show()
+                Dim shown As Integer = 0
+                Using m As New Modal(Sub(f)
+                                         Dim d = TryCast(f, lorlaVia_ThietLapThamSo_DangKyTinChi)
+                                         If d Is Nothing Then Return
+                                         shown += 1
+                                         If shown > 1 Then d.cmdClose.PerformClick() : Return
+                                         d.cmbKy_dang_ky.SelectedValue = ky
+                                         d.cmbID_he.SelectedValue = idHe
+                                         d.cmbID_khoa.SelectedValue = 0
+                                         d.txtSo_tc_min_bt.Text = "10" : d.txtSo_tc_max_bt.Text = "25"
+                                         d.txtSo_tc_min_yeu.Text = "8" : d.txtSo_tc_max_yeu.Text = "14"
+                                         d.dtpTu_ngay1.Value = New Date(2090, 8, 1) : d.dtpTu_ngay1.Checked = True
+                                         d.dtpDen_ngay1.Value = New Date(2090, 8, 15) : d.dtpDen_ngay1.Checked = True
+                                         d.cmdSave.PerformClick()
+                                     End Sub)
+                    frm.cmdAdd.PerformClick()
+                End Using
+                Dim rules = Connect.SelectTable("SELECT Khoa_hoc, So_hoc_trinh_max_bt FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & idHe & " AND Ky_dang_ky = " & ky & " ORDER BY Khoa_hoc")
+                Assert.Equal({"46:25", "47:25"}, rules.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+                Dim shownRows = CType(frm.grvDanhSach.DataSource, DataView).Table.Select("ID_he = " & idHe)
+                Assert.Equal(2, shownRows.Length)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ParameterScreens_SaveTheValuesEditedInTheirGrids()
+        Dim tables = {"PLAN_ThamSoTuDong", "Plan_ThamSoDiTruyen", "Plan_ThamSoDanhGiaThichNghi"}
+        Dim ids = tables.Select(Function(t) NewId("INSERT INTO " & t & " (Ten_tham_so, Toan_tu, Gia_tri, isActive) VALUES (N'ST-thử', N'<=', 1, 0)")).ToArray()
+        Dim idDk = NewId("INSERT INTO PLAN_TinhChatDangKy (Ten_loai, Active, Diem_chus) VALUES (N'ST-loại', 0, N'D')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThietLapThamSoTkb()
+                frm.Show()
+                EditAndSave(frm.grvDanhSach, ids(0), "Gia_tri", 2.5, frm.btnCapNhap)
+            End Using
+            Using frm As New lorlaVia_ThietLapThamSoDiTruyen()
+                frm.Show()
+                EditAndSave(frm.grvDanhSach, ids(1), "Gia_tri", 2.5, frm.btnCapNhap)
+            End Using
+            Using frm As New lorlaVia_ThietLapThamSoDanhGiaThichNghi()
+                frm.Show()
+                EditAndSave(frm.grvDanhSach, ids(2), "Gia_tri", 2.5, frm.btnCapNhap)
+            End Using
+            For i As Integer = 0 To 2
+                Assert.Equal(2.5, CDbl(Connect.ExecuteScalar("SELECT Gia_tri FROM " & tables(i) & " WHERE ID = " & ids(i))))
+            Next
+            Using frm As New lorlaVia_ThietLapDieuKienDangKy()
+                frm.Show()
+                EditAndSave(frm.grvDanhSach, idDk, "Diem_chus", "D,F", frm.btnLuu)
+            End Using
+            Assert.Equal("D,F", Connect.ExecuteScalar("SELECT Diem_chus FROM PLAN_TinhChatDangKy WHERE ID = " & idDk))
+        Finally
+            For i As Integer = 0 To 2
+                Connect.Execute("DELETE FROM " & tables(i) & " WHERE ID = " & ids(i))
+            Next
+            Connect.Execute("DELETE FROM PLAN_TinhChatDangKy WHERE ID = " & idDk)
+        End Try
+    End Sub
+End Class
