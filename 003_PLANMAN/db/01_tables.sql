@@ -2369,7 +2369,7 @@ CREATE TABLE dbo.[TCT_XepLichThiFieldName] (
 GO
 
 CREATE TABLE dbo.[TGQuyDoiHeSo] (
-    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_he_so] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Nam_hoc] NVARCHAR(20),
     [Tu_sinh_vien] INT,
     [Den_sinh_vien] INT,

@@ -5,7 +5,7 @@ Public Class frmHeSo_GiangDay
         txtTu_SV.Text = ValueTuSV
         txtDen_SV.Text = ValueDenSV
         txtHe_so.Text = ValueHeSo
-        cmbNam_hoc.SelectedValue = ValueNam_hoc
+        cmbNam_hoc.Text = ValueNam_hoc
     End Sub
 
     Private Sub GetValueFromUI()

@@ -193,4 +193,41 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
         End Try
     End Sub
+
+    ' The teaching coefficients of a year by class size: added, edited and deleted on their screen.
+    <Fact>
+    Public Sub HeSo_GiangDay_AddsEditsAndDeletesACoefficient()
+        Dim nam = Date.Today.Year - 5
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmHeSo_GiangDay()
+                frm.Show()
+                Dim heSo = Function() Connect.ExecuteScalar("SELECT He_so FROM TGQuyDoiHeSo WHERE Nam_hoc = N'" & nam & "-" & (nam + 1) & "' AND Tu_sinh_vien = 41")
+                frm.cmdAdd.PerformClick()
+                frm.txtTu_SV.Text = "41"
+                frm.txtDen_SV.Text = "80"
+                frm.txtHe_so.Text = "1.2"
+                frm.cmbNam_hoc.SelectedValue = nam
+                frm.cmdSave.PerformClick()
+                Assert.Equal(1.2, CDbl(heSo()))
+                Dim view = frm.grvDanhSach
+                Dim pick = Sub()
+                               view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "Tu_sinh_vien")) = 41)
+                               view.SelectRow(view.FocusedRowHandle)
+                           End Sub
+                pick()
+                frm.cmdEdit.PerformClick()
+                frm.txtHe_so.Text = "1.5"
+                frm.cmdSave.PerformClick()
+                Assert.Equal(1.5, CDbl(heSo()))
+                pick()
+                frm.cmdDelete.PerformClick()
+                Assert.Null(heSo())
+            End Using
+            Assert.Equal(2, seen.Count)
+        Finally
+            Connect.Execute("DELETE FROM TGQuyDoiHeSo WHERE Tu_sinh_vien = 41")
+        End Try
+    End Sub
 End Class
