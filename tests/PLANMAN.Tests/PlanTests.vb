@@ -28,9 +28,9 @@ Public Class PlanTests
         Return tm
     End Function
 
-    ' The texts on the pages of the report preview the last print button showed (then closed).
-    Friend Shared Function PreviewTexts() As List(Of String)
-        Dim f = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last()
+    ' The texts on the pages of a report preview (by default the last one a print button showed), which is closed.
+    Friend Shared Function PreviewTexts(Optional f As Form = Nothing) As List(Of String)
+        f = If(f, Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last())
         Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
         f.Close()
         Return report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(b) b.Text).ToList()

@@ -101,14 +101,19 @@ Namespace ESS.Bussines
             X("UPDATE PLAN_MonGiaoVien SET So_giao_vien = @n WHERE ID_mon = @m AND Hoc_ky = @hk AND Nam_hoc = @nh", P("@n", So_giao_vien), P("@m", ID_mon), P("@hk", mHoc_ky), P("@nh", mNam_hoc))
         End Sub
 
-        Private Const PlanRows As String = "SELECT km.ID_kh_mon, km.ID_lop, l.Ten_lop, l.Khoa_hoc, l.ID_he, l.ID_khoa, l.So_sv, CASE l.Ca_hoc WHEN 0 THEN 'S' WHEN 1 THEN 'C' WHEN 2 THEN 'T' END AS Ca_hoc, km.ID_mon, m.Ten_mon, m.ID_bm, km.So_top, km.Ly_thuyet AS LT, " &
+        Private Const PlanRows As String = "SELECT km.ID_kh_mon, km.ID_lop, l.Ten_lop, l.Khoa_hoc, l.ID_he, l.ID_khoa, l.So_sv, l.Ca_hoc, km.ID_mon, m.Ten_mon, m.ID_bm, km.So_top, km.Ly_thuyet AS LT, " &
             "km.Thuc_hanh AS TH, km.Bai_tap AS BT, km.Bai_tap_lon AS BTL, km.Thuc_tap, km.Tong_so_tiet AS So_tiet, ISNULL(km.ID_cb, '') AS ID_cb, gv.Ma_cb, gv.Ho_ten, ISNULL(km.ID_phong_hoc, 0) AS ID_phong_hoc, p.So_phong AS Ten_phong, p.Suc_chua " &
             "FROM PLAN_KeHoachMon km JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = km.ID_cb " &
             "LEFT JOIN dmPhongHoc p ON p.ID_phong = km.ID_phong_hoc WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh "
 
+        ' The plan rows with Ca_hoc as the shift's eCA_HOC name (S, C, T), which the assignment screens filter on.
+        Private Shared Function ShiftCode(sql As String) As String
+            Return sql.Replace("l.Ca_hoc,", "CASE l.Ca_hoc WHEN 0 THEN 'S' WHEN 1 THEN 'C' WHEN 2 THEN 'T' END AS Ca_hoc,")
+        End Function
+
         ' The term's plans with their lecturer and room, for assigning them.
         Public Function PhanBoGiaoVien() As DataTable
-            Return Q(PlanRows & "ORDER BY l.Ten_lop, m.Ten_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+            Return Q(ShiftCode(PlanRows) & "ORDER BY l.Ten_lop, m.Ten_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
         End Function
 
         Public Sub Update_KeHoachMon_GiaoVien(ID_kh_mon As Integer, ID_cb As String, ID_phong_hoc As Integer)
@@ -118,7 +123,7 @@ Namespace ESS.Bussines
 
         ' One row per practice group (Top_thu 1 .. So_top) of the term's plans with practice, with its room (PLAN_PhanPhongThucHanh).
         Public Function PhanBoPhongThucHanh() As DataTable
-            Dim plans As DataTable = Q(PlanRows & "AND ISNULL(km.Thuc_hanh,0) > 0 ORDER BY l.Ten_lop, m.Ten_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+            Dim plans As DataTable = Q(ShiftCode(PlanRows) & "AND ISNULL(km.Thuc_hanh,0) > 0 ORDER BY l.Ten_lop, m.Ten_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
             Dim dt As DataTable = plans.Clone
             dt.Columns.Add("Top_thu", GetType(Integer)) : dt.Columns.Add("ID_phong", GetType(Integer)) : dt.Columns.Add("ID_phan_bo", GetType(Integer))
             dt.Columns("Ten_phong").ReadOnly = False
