@@ -230,4 +230,33 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM TGQuyDoiHeSo WHERE Tu_sinh_vien = 41")
         End Try
     End Sub
+
+    ' A lecturer's subjects within the department: one added from the department's list, then removed.
+    <Fact>
+    Public Sub BoMon_GiaoVien_TheoMonHoc_GivesALecturerASubjectAndTakesItBack()
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn môn dạy')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'MD-M1', N'Môn dạy thử', " & idBm & ")")
+        Dim count = Function() CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'MD-CB1' AND ID_mon = " & idMon & " AND ID_bm = " & idBm))
+        Dim added, listed As Integer
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmBoMon_GiaoVien_TheoMonHoc(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       frm.grvDanhSachChon.FocusedRowHandle = 0
+                                                       frm.btnThemMon.PerformClick()
+                                                       added = count()
+                                                       listed = frm.grvDanhSach.DataRowCount
+                                                       frm.grvDanhSach.FocusedRowHandle = 0
+                                                       frm.btnXoaMon.PerformClick()
+                                                   End Sub)
+                frm.ShowDialog(idBm, "MD-CB1", "Giảng viên môn dạy")
+            End Using
+            Assert.Equal({1, 1, 0}, {added, listed, count()})
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'MD-CB1'")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+        End Try
+    End Sub
 End Class
