@@ -10,7 +10,7 @@ Public Class PlanTests
     End Function
 
     ' Acts once on each modal form that opens (act gets the form: a dialog the screen opens to ask for its settings),
-    ' then closes it when still open; notes each one's title and labels in seen. The act runs after the timer's tick,
+    ' then closes it when still open; notes each one's title and labels in seen (and what the act threw, after ! ). The act runs after the timer's tick,
     ' so that the dialogs it opens in turn are answered too.
     Friend Shared Function OnModal(seen As List(Of String), Optional act As Action(Of Form) = Nothing) As Timer
         Dim tm As New Timer With {.Interval = 50}
@@ -19,7 +19,11 @@ Public Class PlanTests
                                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso done.Add(x)).ToList()
                                     seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
                                     f.BeginInvoke(Sub()
-                                                      If act IsNot Nothing Then act(f)
+                                                      Try
+                                                          If act IsNot Nothing Then act(f)
+                                                      Catch ex As Exception
+                                                          seen.Add("! " & ex.Message)
+                                                      End Try
                                                       If Not f.IsDisposed AndAlso f.Visible Then f.Close()
                                                   End Sub)
                                 Next

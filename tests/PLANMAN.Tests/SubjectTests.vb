@@ -3,7 +3,7 @@ Imports ESSConnect
 Imports PLANMAN
 
 ' Subjects and classes: the subject dialog hands back what was typed in it, periods of each kind included; the class
-' list deletes a class and sends the listed ones out of school.
+' list deletes a class and sends the listed ones out of school; curriculum designs are added and deleted.
 <Collection("Program")>
 Public Class SubjectTests
     <Fact>
@@ -74,4 +74,43 @@ Public Class SubjectTests
         Next
         Return Nothing
     End Function
+
+    <Fact>
+    Public Sub ThietKe_ChuongTrinhDaoTao_AddsAndDeletesADesign()
+        Dim idCn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh, Ma_chuyen_nganh) VALUES (N'CN thiết kế', N'TK-CN') SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmThietKe_ChuongTrinhDaoTaoItem Then
+                                                           Dim item = CType(d, frmThietKe_ChuongTrinhDaoTaoItem)
+                                                           item.luID_chuyen_nganh.EditValue = idCn
+                                                           item.nrSo_hoc_ky.Value = 8
+                                                           item.nrSo_hoc_trinh.Value = 90
+                                                           item.btnCatNhat.PerformClick()
+                                                       ElseIf d.Text = "Xác nhận" Then
+                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                                       End If
+                                                   End Sub), frm As New frmThietKe_ChuongTrinhDaoTaoDanhSach()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                Dim press = Sub(column As DevExpress.XtraGrid.Columns.GridColumn)
+                                view.FocusedRowHandle = 0
+                                view.FocusedColumn = column
+                                view.ShowEditor()
+                                view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+                            End Sub
+                press(frm.GridColumn7)
+                Assert.Equal("CN thiết kế", view.GetRowCellValue(0, "Chuyen_nganh"))
+                Assert.Equal(90, CInt(view.GetRowCellValue(0, "So_hoc_trinh")))
+                press(frm.GridColumn9)
+                Assert.Equal(0, CInt(view.GetRowCellValue(0, "ID_dt")))
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_ChuongTrinhDaoTao WHERE ID_chuyen_nganh = " & idCn)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+        End Try
+    End Sub
 End Class
