@@ -113,4 +113,34 @@ Public Class SubjectTests
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
         End Try
     End Sub
+
+    ' Shifts shared out automatically: the ticked classes take the morning and the afternoon in turn.
+    <Fact>
+    Public Sub PhanBoCaHoc_SharesTheTickedClassesBetweenMorningAndAfternoon()
+        Dim id = Function(sql As String) CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+        Dim idHe = id("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ ca học')")
+        Dim idCn = id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN ca học')")
+        Dim idCs = id("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'CA-CS', N'Cơ sở ca học')")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (0, N'Sáng'), (1, N'Chiều')")
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_co_so_dt, Khoa_hoc, Ca_hoc, Ra_truong) VALUES (N'CA-A', " & idHe & ", " & idCn & ", " & idCs & ", 50, 0, 0), (N'CA-B', " & idHe & ", " & idCn & ", " & idCs & ", 50, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmPhanBoCaHoc()
+                frm.Show()
+                frm.chkAll.Checked = True
+                frm.btnTuDong.PerformClick()
+                Dim view = frm.grvDanhSach
+                Assert.Equal({"Sáng", "Chiều"}, Enumerable.Range(0, view.DataRowCount).Select(Function(h) CStr(view.GetRowCellValue(h, "Ten_ca"))))
+            End Using
+            Assert.Equal(1, seen.Count)
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT Ca_hoc FROM STU_Lop WHERE Ten_lop = N'CA-B'")))
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE Ten_lop IN (N'CA-A', N'CA-B')")
+            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca IN (0, 1)")
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class
