@@ -41,14 +41,14 @@ Public Class PlanTests
     End Function
 
     ' A year plan with a term of two weeks; returns the plan and its week ids.
-    Private Shared Function NewTermPlan(namHoc As String) As Integer()
+    Friend Shared Function NewTermPlan(namHoc As String) As Integer()
         Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
         Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & namHoc & "', 1, 2)")
         Return {idKh, NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '2090-09-04', '2090-09-10')"),
                 NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 2, '2090-09-11', '2090-09-17')")}
     End Function
 
-    Private Shared Sub DeleteTermPlan(namHoc As String)
+    Friend Shared Sub DeleteTermPlan(namHoc As String)
         Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh IN (SELECT ID_kh FROM PLAN_KeHoachNam WHERE Nam_hoc = N'" & namHoc & "')")
         Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & namHoc & "'")
         Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE Nam_hoc = N'" & namHoc & "'")

@@ -259,4 +259,43 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
         End Try
     End Sub
+
+    ' The search of the year-plan timetable: in a chosen week, the lecturers who teach and those who are free.
+    <Fact>
+    Public Sub TimKiem_FindsTheBusyAndTheFreeLecturersOfAWeek()
+        Const namHoc As String = "2082-2083"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TK-LOP1', 82, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TK-M1', N'Môn tìm kiếm')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TK-CB1', N'TK-CB1', N'Giảng viên bận', 1), (N'TK-CB2', N'TK-CB2', N'Giảng viên rỗi', 1)")
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, Ca_hoc) VALUES (" & idKhMon & ", " & plan(1) & ", 2, 1, 3, N'TK-CB1', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmTimKiem()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = plan(0)
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbTuan_thu.SelectedValue = plan(1)
+                Dim found = Function(opt As RadioButton)
+                                opt.Checked = True
+                                frm.cmdTimKiem.PerformClick()
+                                Return CType(frm.grdViewKetQua.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Ho_ten"))).ToList()
+                            End Function
+                Assert.Equal({"Giảng viên bận"}, found(frm.optGiao_vien_ban))
+                Dim free = found(frm.optGiao_vien_roi)
+                Assert.Contains("Giảng viên rỗi", free)
+                Assert.DoesNotContain("Giảng viên bận", free)
+            End Using
+            Assert.Empty(seen)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb IN (N'TK-CB1', N'TK-CB2')")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
