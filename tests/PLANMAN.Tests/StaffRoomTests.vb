@@ -298,4 +298,38 @@ Public Class StaffRoomTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' Automatic practice-room assignment: each practice group of the shift's plans gets a practice room that holds its class.
+    <Fact>
+    Public Sub PhanPhongHocThucHanh_GivesEachPracticeGroupARoomThatHoldsIt()
+        Const namHoc As String = "2080-2081"
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLoai = NewId("INSERT INTO dmLoaiPhong (Ten_loai_phong, Thuc_hanh) VALUES (N'Phòng máy thử', 1)")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua, ID_loai_phong) VALUES (N'TH-01', 30, " & idLoai & ")")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, Ra_truong) VALUES (N'TH-LOP1', 25, 0, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TH-M1', N'Môn thực hành')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_hanh, So_top) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 15, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmPhanPhongHocThucHanh()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbCa_hoc.SelectedIndex = 0
+                frm.cmdPhanphongTuDong.PerformClick()
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: Đã phân phòng tự động xong", "Thông báo: Đã lưu thành công "}, seen)
+            Assert.Equal(idPhong, CInt(Connect.ExecuteScalar("SELECT ID_phong FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon = " & idKhMon & " AND Top_thu = 1")))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmLoaiPhong WHERE ID_loai_phong = " & idLoai)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
 End Class

@@ -180,11 +180,11 @@ Namespace ESS.Bussines
         End Sub
     End Class
 
-    ' Practice rooms of the practice groups (Top_thu) of subject plans (PLAN_PhanPhongThucHanh).
+    ' Practice rooms of the practice groups (Top_thu) of subject plans (PLAN_PhanPhongThucHanh); the load lists the saved ones.
     Public Class PhanPhongThucHanh_BLL
         Public Function Load_PhanPhongThucHanh(Hoc_ky As Integer, Nam_hoc As String, ID_khoa As Integer) As DataTable
             Return Q("SELECT pp.ID_phan_bo, km.ID_kh_mon, l.Ten_lop, dm.Ten_mon, km.So_top, pp.Top_thu, pp.ID_phong, p.So_phong AS Ten_phong, pp.ID_cb, gv.Ho_ten FROM PLAN_KeHoachMon km " &
-                     "JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc dm ON dm.ID_mon = km.ID_mon LEFT JOIN PLAN_PhanPhongThucHanh pp ON pp.ID_kh_mon = km.ID_kh_mon " &
+                     "JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc dm ON dm.ID_mon = km.ID_mon JOIN PLAN_PhanPhongThucHanh pp ON pp.ID_kh_mon = km.ID_kh_mon " &
                      "LEFT JOIN dmPhongHoc p ON p.ID_phong = pp.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = pp.ID_cb " &
                      "WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh AND ISNULL(km.Thuc_hanh,0) > 0 AND (@k = 0 OR l.ID_khoa = @k) ORDER BY l.Ten_lop, dm.Ten_mon, pp.Top_thu",
                      P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@k", ID_khoa))

@@ -132,7 +132,7 @@ Namespace ESS.Bussines
             For Each r As DataRow In plans.Rows
                 For t As Integer = 1 To Math.Max(N(r("So_top")), 1)
                     Dim nr As DataRow = dt.Rows.Add(r.ItemArray)
-                    nr("Top_thu") = t
+                    nr("Top_thu") = t : nr("ID_phong") = 0
                     Dim hit = pp.Select("ID_kh_mon = " & N(r("ID_kh_mon")) & " AND Top_thu = " & t)
                     If hit.Length > 0 Then nr("ID_phong") = N(hit(0)("ID_phong")) : nr("Ten_phong") = Str(hit(0)("So_phong")) : nr("ID_phan_bo") = N(hit(0)("ID_phan_bo"))
                 Next
