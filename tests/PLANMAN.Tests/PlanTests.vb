@@ -10,7 +10,7 @@ Public Class PlanTests
     End Function
 
     ' Acts once on each modal form that opens (act gets the form: a dialog the screen opens to ask for its settings),
-    ' then closes it when still open; notes each one's title and labels in seen. The act runs after the timer's tick,
+    ' then closes it when still open; notes each one's title and labels in seen (and what the act threw, after ! ). The act runs after the timer's tick,
     ' so that the dialogs it opens in turn are answered too.
     Friend Shared Function OnModal(seen As List(Of String), Optional act As Action(Of Form) = Nothing) As Timer
         Dim tm As New Timer With {.Interval = 50}
@@ -19,7 +19,11 @@ Public Class PlanTests
                                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso done.Add(x)).ToList()
                                     seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
                                     f.BeginInvoke(Sub()
-                                                      If act IsNot Nothing Then act(f)
+                                                      Try
+                                                          If act IsNot Nothing Then act(f)
+                                                      Catch ex As Exception
+                                                          seen.Add("! " & ex.Message)
+                                                      End Try
                                                       If Not f.IsDisposed AndAlso f.Visible Then f.Close()
                                                   End Sub)
                                 Next
@@ -28,23 +32,23 @@ Public Class PlanTests
         Return tm
     End Function
 
-    ' The texts on the pages of the report preview the last print button showed (then closed).
-    Friend Shared Function PreviewTexts() As List(Of String)
-        Dim f = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last()
+    ' The texts on the pages of a report preview (by default the last one a print button showed), which is closed.
+    Friend Shared Function PreviewTexts(Optional f As Form = Nothing) As List(Of String)
+        f = If(f, Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last())
         Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
         f.Close()
         Return report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(b) b.Text).ToList()
     End Function
 
     ' A year plan with a term of two weeks; returns the plan and its week ids.
-    Private Shared Function NewTermPlan(namHoc As String) As Integer()
+    Friend Shared Function NewTermPlan(namHoc As String) As Integer()
         Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
         Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & namHoc & "', 1, 2)")
         Return {idKh, NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '2090-09-04', '2090-09-10')"),
                 NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 2, '2090-09-11', '2090-09-17')")}
     End Function
 
-    Private Shared Sub DeleteTermPlan(namHoc As String)
+    Friend Shared Sub DeleteTermPlan(namHoc As String)
         Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh IN (SELECT ID_kh FROM PLAN_KeHoachNam WHERE Nam_hoc = N'" & namHoc & "')")
         Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & namHoc & "'")
         Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE Nam_hoc = N'" & namHoc & "'")
