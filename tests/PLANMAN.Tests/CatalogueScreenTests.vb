@@ -165,4 +165,32 @@ Public Class CatalogueScreenTests
             Assert.Empty(frm.tabMonHoc.Controls)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ChonLop_PrintsTheClassesOfTheChosenLevelAndIntake()
+        Dim he = CInt(Connect.ExecuteScalar("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ in lớp') SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc) VALUES (N'CL-A', " & he & ", 48), (N'CL-B', " & he & ", 48), (N'CL-C', " & he & ", 49)")
+        Dim file = IO.Path.Combine(Application.StartupPath, "temp0.xls")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ChonLop(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHe.SelectedValue = he
+                frm.cmbKhoaHoc.SelectedValue = 48
+                IO.File.Delete(file)
+                frm.cmdLop.PerformClick()
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim texts = pkg.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) c.Text)).ToList()
+                Assert.Contains("CL-A", texts)
+                Assert.Contains("CL-B", texts)
+                Assert.DoesNotContain("CL-C", texts)
+            End Using
+        Finally
+            For i As Integer = 0 To 20
+                IO.File.Delete(IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls"))
+            Next
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_he = " & he & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
+        End Try
+    End Sub
 End Class
