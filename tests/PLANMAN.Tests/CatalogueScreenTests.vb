@@ -193,4 +193,31 @@ Public Class CatalogueScreenTests
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_he = " & he & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub GenBangVaCauTrucBang_MakesTheYearsTables_AndCopiesTheYearsRows()
+        ' the shipped settings split four tables by the years of the registration periods, one year more on each side
+        Dim year As Integer = Date.Today.Year + 4
+        Dim tables = Function() Connect.SelectTable("SELECT name FROM sys.tables").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)).ToLower()).ToList()
+        Dim before = tables()
+        Dim ky = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & year & "-" & (year + 1) & "', 1) SELECT @@IDENTITY"))
+        Dim montc = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky) VALUES (990051, " & ky & ") SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GenBangVaCauTrucBang(), answer As New Dialogs()
+                frm.Show()
+                frm.btnTachCauTrucBang.PerformClick()
+                frm.btnTachData.PerformClick()
+                Assert.Empty(answer.Seen)
+            End Using
+            Assert.Contains("plan_montinchi_tc_" & (year - 2001), tables())
+            Assert.Equal(montc, CInt(Connect.ExecuteScalar("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC_" & (year - 2000))))
+        Finally
+            For Each t In tables().Except(before)
+                Connect.Execute("DROP TABLE " & t)
+            Next
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf &
+                            "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
 End Class
