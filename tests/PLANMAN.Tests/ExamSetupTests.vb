@@ -217,4 +217,38 @@ Public Class ExamSetupTests
                             "DELETE FROM STU_Lop WHERE ID_lop = " & lop)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub DotThiTheoKy_AssignsATermsCreditClassToTheExamPeriod()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim namHoc As String = year & "-" & (year + 1)
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (2, N'" & namHoc & "', 1)")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ten_mon) VALUES (990061, N'Môn gán thi')")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (990061, " & ky & ", 3)")
+        Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & montc & ", N'GM-LHP')")
+        Assert.True(Program.SignIn("admin"))
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi, ID_cb_tao) VALUES (2, N'" & namHoc & "', N'1', 1, N'" & CStr(mdlCommon.gobjUser.UserID) & "')")
+        Try
+            Using frm As New lorlaVia_DotThiTheoKy()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                frm.grvDanhSach.FocusedRowHandle = 0
+                CatalogueScreenTests.Through(Of lorlaVia_ChonDoiTuongThi)(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSach, frm.GridColumn7),
+                    Sub(d)
+                        Dim candidates = d.grvDanhSachChon
+                        candidates.FocusedRowHandle = Enumerable.Range(0, candidates.RowCount).First(Function(h) Equals(candidates.GetRowCellValue(h, "ID_lop_tc"), loptc))
+                        CatalogueScreenTests.PressCell(candidates, d.GridColumn38)
+                    End Sub)
+            End Using
+            Assert.Equal(990061, CInt(Connect.ExecuteScalar("SELECT ID_mon FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & " AND ID_lop_tc = " & loptc)))
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon = 990061" & vbCrLf &
+                            "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
 End Class
