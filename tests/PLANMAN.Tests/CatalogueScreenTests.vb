@@ -220,4 +220,39 @@ Public Class CatalogueScreenTests
                             "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub DanhSachDotDangKy_LocksUnlocksAndBacksUpAPeriodsRegistrations()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim ky = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (2, N'" & year & "-" & (year + 1) & "', 1) SELECT @@IDENTITY"))
+        Dim montc = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky) VALUES (990071, " & ky & ") SELECT @@IDENTITY"))
+        Dim loptc = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc) VALUES (" & montc & ") SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (N'BK-SV', " & loptc & ")")
+        Dim locked = Function() CBool(Connect.ExecuteScalar("SELECT lock_ds_lop FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky))
+        Dim copy As String = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhSachDotDangKy(), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.cmbNam_hoc.SelectedValue = year
+                Dim view = frm.grvDanhSach
+                For Each column In {frm.GridColumn20, frm.GridColumn21, frm.GridColumn18}
+                    view.FocusedRowHandle = 0
+                    PressCell(view, column)
+                    If column Is frm.GridColumn20 Then Assert.True(locked())
+                Next
+                Assert.False(locked())
+            End Using
+            copy = CStr(Connect.ExecuteScalar("SELECT Ten_bang_backup FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky))
+            Assert.Equal("BK-SV", Connect.ExecuteScalar("SELECT ID_sv FROM " & copy))
+        Finally
+            If copy IsNot Nothing Then Connect.Execute("DROP TABLE " & copy)
+            Connect.Execute("DELETE FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky & vbCrLf &
+                            "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf &
+                            "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
 End Class
