@@ -91,8 +91,10 @@ Public Class CatalogueScreenTests
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_DanhSachDotDangKy()
                 frm.Show()
-                frm.cmbHoc_ky.SelectedValue = 2
                 frm.cmbNam_hoc.SelectedValue = year
+                ' the list is read when the term changes
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
                 Dim view = frm.grvDanhSach
                 Assert.Equal(0, CInt(view.GetRowCellValue(0, "Ky_dang_ky")))
                 view.FocusedRowHandle = 0
@@ -234,8 +236,10 @@ Public Class CatalogueScreenTests
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_DanhSachDotDangKy(), answer As New Dialogs("Yes")
                 frm.Show()
-                frm.cmbHoc_ky.SelectedValue = 2
                 frm.cmbNam_hoc.SelectedValue = year
+                ' the list is read when the term changes
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
                 Dim view = frm.grvDanhSach
                 For Each column In {frm.GridColumn20, frm.GridColumn21, frm.GridColumn18}
                     view.FocusedRowHandle = 0
