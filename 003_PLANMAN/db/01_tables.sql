@@ -652,7 +652,8 @@ CREATE TABLE dbo.[MARK_TochucThiChiTiet_TC] (
     [Nam_hoc_diem] NVARCHAR(200),
     [So_bao_danh] NVARCHAR(50),
     [So_phach] NVARCHAR(50),
-    [Tui_so] NVARCHAR(50)
+    [Tui_so] NVARCHAR(50),
+    [OrderBy] INT
 )
 GO
 
@@ -1066,7 +1067,9 @@ CREATE TABLE dbo.[PLAN_GiaoVien] (
     [Ma_cb] NVARCHAR(200),
     [Ngay_sinh] DATETIME,
     [SDT] NVARCHAR(200),
-    [Thinh_giang] BIT DEFAULT 0
+    [Thinh_giang] BIT DEFAULT 0,
+    [UserGroup] INT,
+    [Email] NVARCHAR(200)
 )
 GO
 
@@ -1270,9 +1273,12 @@ GO
 
 CREATE TABLE dbo.[PLAN_KeHoachThi_DotThi_Main] (
     [ID_dot_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Dot_thi] NVARCHAR(200),
+    [Dot_thi] INT,
     [Hoc_ky] INT,
-    [Nam_hoc] NVARCHAR(20)
+    [Nam_hoc] NVARCHAR(20),
+    [Mo_ta] NVARCHAR(500),
+    [Tu_ngay] DATETIME,
+    [Den_ngay] DATETIME
 )
 GO
 
@@ -1280,7 +1286,8 @@ CREATE TABLE dbo.[PLAN_KeHoachThi_DotThi_NhomThi] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [ID_dot_thi] INT,
     [ID_mon] INT,
-    [ID_lop_tc] INT
+    [ID_lop_tc] INT,
+    [Nhom_thi_so] INT
 )
 GO
 
@@ -1298,6 +1305,13 @@ CREATE TABLE dbo.[PLAN_KeHoachTuan] (
     [ID_kh] INT,
     [Tu_ngay] DATETIME,
     [Tuan_thu] INT
+)
+GO
+
+CREATE TABLE dbo.[PLAN_KeHoachTuan_Lock] (
+    [ID_kh_tuan] INT,
+    [UserID] INT,
+    [Lock] BIT DEFAULT 0
 )
 GO
 
@@ -1928,7 +1942,10 @@ CREATE TABLE dbo.[STU_DanhSach] (
     [ID_sv] NVARCHAR(50),
     [ToChuyenNganh] BIT DEFAULT 0,
     [ToKhongChuyenNganh] BIT DEFAULT 0,
-    [Trang_thai] INT
+    [Trang_thai] INT,
+    [Cu_tuyen] BIT DEFAULT 0,
+    [Dia_chi] BIT DEFAULT 0,
+    [Ngoai_ngan_sach] BIT DEFAULT 0
 )
 GO
 
@@ -1973,8 +1990,9 @@ CREATE TABLE dbo.[STU_DanhSachLopTinChi] (
     [So_tin_chi_LT] FLOAT,
     [So_tin_chi_TH] FLOAT,
     [Thong_tin_lich_hoc] NVARCHAR(MAX),
-    [Tinh_chat] INT,
-    [Tinh_chat_mon] INT
+    [Tinh_chat] NVARCHAR(200),
+    [Tinh_chat_mon] INT,
+    [So_tien_nop] FLOAT
 )
 GO
 

@@ -19,19 +19,20 @@ Namespace ESS.Bussines
         ' Classes the student has registered in the period(s) (Ky_dang_kys: one or a comma list).
         Public Function DanhSachLopDaDangKy(ID_sv As Object, Ky_dang_kys As String, Optional extra As String = "") As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
-            Return Q("SELECT d.ID_sv, d.ID_lop_tc, l.Ten_lop_hp, l.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, m.So_tin_chi, m.Ky_dang_ky, d.Duyet, d.Ngay_dang_ky " &
+            Return Q("SELECT d.ID_sv, d.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop_tc, l.ID_mon_tc, ISNULL(l.ID_lop_lt, 0) AS ID_lop_lt, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, m.So_tin_chi, m.Ky_dang_ky, d.Duyet, d.Ngay_dang_ky, " &
+                     "d.Huy_dang_ky, ISNULL(d.Rut_bot_hoc_phan, 0) AS Rut_bot_hoc_phan, ISNULL(d.Hoc_lai, 0) AS Hoc_lai, ISNULL(d.So_tien_nop, 0) AS So_tien_nop, ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi x WHERE x.ID_lop_tc = l.ID_lop_tc AND ISNULL(x.Huy_dang_ky,0) = 0 AND ISNULL(x.Rut_bot_hoc_phan,0) = 0) AS Con_trong " &
                      "FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                      "WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") ORDER BY dm.Ten_mon", ps.ToArray)
         End Function
 
         Private Const TkbCols As String = "SELECT s.ID_lop_tc, l.Ten_lop_hp, l.ID_mon_tc, dm.Ten_mon, s.Thu AS thu, s.Tiet AS tiet, s.So_tiet, s.Tu_ngay, s.Den_ngay, s.Tu_tuan, s.Den_tuan, p.So_phong AS Ten_phong, gv.Ho_ten " &
-            "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+            ", s.Ca_hoc, s.ID_phong, s.ID_cb FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
             "LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb "
 
         ' Sessions of the classes the student has registered.
         Public Function TKBLopDaDangKy(ID_sv As Object, Ky_dang_kys As String, Optional extra As String = "") As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
-            Return Q(TkbCols & "JOIN STU_DanhSachLopTinChi d ON d.ID_lop_tc = s.ID_lop_tc WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") AND s.Thu >= 0 " &
+            Return Q(TkbCols.Replace(" FROM ", ", d.Huy_dang_ky, d.Rut_bot_hoc_phan FROM ") & "JOIN STU_DanhSachLopTinChi d ON d.ID_lop_tc = s.ID_lop_tc WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") AND s.Thu >= 0 " &
                      "ORDER BY s.Thu, s.Tiet", ps.ToArray)
         End Function
 
@@ -44,20 +45,26 @@ Namespace ESS.Bussines
 
         ' Subjects of the period open to this student's programme (PLAN_PhamViDangKy_TC; 0 in a scope column = any).
         Public Function DanhSachHocPhanDuocDangKy(Ky_dang_ky As Object) As DataTable
-            Return Q("SELECT DISTINCT m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Tu_chon FROM PLAN_MonTinChi_TC m JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+            Return Q("SELECT DISTINCT m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Tu_chon, '' AS Hoc_lai, '' AS Diem_chu, " &
+                "(SELECT MIN(ct.Ky_thu) FROM PLAN_ChuongTrinhDaoTaoChiTiet ct WHERE ct.ID_dt = @dt AND ct.ID_mon = m.ID_mon) AS Ky_thu FROM PLAN_MonTinChi_TC m JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                 "WHERE m.Ky_dang_ky = @k AND (@he = 0 OR EXISTS (SELECT 1 FROM PLAN_PhamViDangKy_TC p WHERE p.ID_mon_tc = m.ID_mon_tc AND (ISNULL(p.ID_he,0) = 0 OR p.ID_he = @he) " &
                 "AND (ISNULL(p.ID_khoa,0) = 0 OR p.ID_khoa = @khoa) AND (ISNULL(p.ID_nganh,0) = 0 OR p.ID_nganh = @ng) AND (ISNULL(p.ID_chuyen_nganh,0) = 0 OR p.ID_chuyen_nganh = @cn) " &
                 "AND (ISNULL(p.Khoa_hoc,0) = 0 OR p.Khoa_hoc = @kh)) OR EXISTS (SELECT 1 FROM PLAN_LopTinChi_TC l JOIN PLAN_PhamViDangKyLop_TC pl ON pl.ID_lop_tc = l.ID_lop_tc " &
                 "JOIN STU_DanhSach ds ON ds.ID_lop = pl.ID_lop WHERE l.ID_mon_tc = m.ID_mon_tc AND ds.ID_sv = @sv)) ORDER BY dm.Ten_mon",
-                P("@k", N(Ky_dang_ky)), P("@he", mID_he), P("@khoa", mID_khoa), P("@ng", mID_nganh), P("@cn", mID_chuyen_nganh), P("@kh", mKhoa_hoc), P("@sv", mID_sv))
+                P("@k", N(Ky_dang_ky)), P("@he", mID_he), P("@khoa", mID_khoa), P("@ng", mID_nganh), P("@cn", mID_chuyen_nganh), P("@kh", mKhoa_hoc), P("@sv", mID_sv), P("@dt", mID_dt))
         End Function
 
-        ' Open classes of a subject with their registered count, those the student's class may join listed first.
-        Public Function DanhSachLopDuocDangKy(ID_sv As Object, ID_mon_tc As Integer) As DataTable
-            Return Q("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.So_sv_max, l.So_sv_min, l.isThuc_hanh, l.ID_lop_lt, l.Tu_ngay, l.Den_ngay, " &
+        ' Open classes of a subject (or a comma list of subjects) with their registered count and free places (Con_trong), those the student's class may join listed first.
+        Public Function DanhSachLopDuocDangKy(ID_sv As Object, ID_mon_tcs As Object) As DataTable
+            Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
+            Dim m As String = InList("m", Str(ID_mon_tcs), ps)
+            Return Q("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop_tc, l.STT_lop, l.ID_lops, l.So_sv_max, l.So_sv_min, l.isThuc_hanh, ISNULL(l.ID_lop_lt, 0) AS ID_lop_lt, l.Tu_ngay, l.Den_ngay, " &
+                "mt.ID_mon_tc, mt.ID_mon, dm.Ky_hieu, dm.Ten_mon, mt.So_tin_chi, '' AS Hoc_lai, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky, " &
+                "ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS Con_trong, " &
                 "CASE WHEN EXISTS (SELECT 1 FROM PLAN_PhamViDangKyLop_TC pl JOIN STU_DanhSach ds ON ds.ID_lop = pl.ID_lop WHERE pl.ID_lop_tc = l.ID_lop_tc AND ds.ID_sv = @sv) THEN 1 ELSE 0 END AS Dung_lop " &
-                "FROM PLAN_LopTinChi_TC l WHERE l.ID_mon_tc = @m AND ISNULL(l.Huy_lop,0) = 0 ORDER BY Dung_lop DESC, l.STT_lop", P("@sv", Str(ID_sv)), P("@m", ID_mon_tc))
+                "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC mt ON mt.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = mt.ID_mon " &
+                "WHERE l.ID_mon_tc IN (" & m & ") AND ISNULL(l.Huy_lop,0) = 0 ORDER BY Dung_lop DESC, dm.Ten_mon, l.STT_lop", ps.ToArray)
         End Function
 
         ' The periods (Ky_dang_ky list "1,2") of a term and year; "" when none.
@@ -82,15 +89,18 @@ Namespace ESS.Bussines
         ' Students of the classes (comma list) who have not registered a class of subject ID_mon in period ID_dk.
         Public Function HienThi_ESSDanhSachSinhVienChuaDangKyHocPhan(ID_dk As Integer, ID_mon As Integer, ID_lops As String) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@k", ID_dk), P("@m", ID_mon)}
-            Return Q("SELECT ds.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, ds.ID_lop, l.Ten_lop, CAST(0 AS BIT) AS Chon FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop l ON l.ID_lop = ds.ID_lop " &
+            Return Q("SELECT ds.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, ds.ID_lop, l.Ten_lop, CAST(0 AS BIT) AS Chon, CAST(0 AS BIT) AS Da_dang_ky FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop l ON l.ID_lop = ds.ID_lop " &
                 "WHERE ds.Trang_thai = 0 AND ds.ID_lop IN (" & InList("lop", ID_lops, ps) & ") AND NOT EXISTS (SELECT 1 FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC lt ON lt.ID_lop_tc = d.ID_lop_tc " &
                 "JOIN PLAN_MonTinChi_TC mt ON mt.ID_mon_tc = lt.ID_mon_tc WHERE d.ID_sv = ds.ID_sv AND mt.Ky_dang_ky = @k AND mt.ID_mon = @m AND " & Registered & ") ORDER BY l.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
 
         ' Classes of subject ID_mon in period ID_dk with their registered count.
         Public Function HienThi_ESSDanhSachLopHocPhanTheoMon(ID_dk As Integer, ID_mon As Integer) As DataTable
-            Return Q("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, m.ID_mon_tc, l.So_sv_max, l.isThuc_hanh, l.ID_lop_lt, (SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky " &
-                     "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = @k AND m.ID_mon = @m AND ISNULL(l.Huy_lop,0) = 0 ORDER BY l.STT_lop",
+            Return Q("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop_tc, l.STT_lop, m.ID_mon_tc, m.ID_mon, dm.Ten_mon, l.So_sv_max, l.isThuc_hanh, ISNULL(l.ID_lop_lt, 0) AS ID_lop_lt, l.Ghi_chu AS Ghi_chu_lop, " &
+                     "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky, " &
+                     "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_luong_dang_ky, " &
+                     "ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS Con_trong " &
+                     "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon WHERE m.Ky_dang_ky = @k AND m.ID_mon = @m AND ISNULL(l.Huy_lop,0) = 0 ORDER BY l.STT_lop",
                      P("@k", ID_dk), P("@m", ID_mon))
         End Function
     End Class

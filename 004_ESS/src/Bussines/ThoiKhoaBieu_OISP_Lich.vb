@@ -118,15 +118,53 @@ Namespace ESS.Bussines
             Return dt
         End Function
 
+        ' The credit classes of the scope, one row each as the simple timetable edits them: the class's fields, the dates of its
+        ' sessions and one column Thu_0..Thu_6 per day holding its sessions then as "from-to,room", joined by ";".
         Public Function LoadThoiKhoaBieu_TheoPhamVi() As DataTable
-            Return Lich(Function(s) True)
+            Dim dt As DataTable = Q("SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.STT_lop, l.Ten_lop_hp AS Ten_lop_tc, l.So_sv_max, l.Ghi_chu, l.ID_cb, l.Hoc_ky_vao_diem, l.Nam_hoc_vao_diem, " &
+                "l.isHien_thi_tren_cong, l.ID_dts, l.ID_lops, dm.Ky_hieu, dm.Ten_mon, dm.Ten_viet_tat, m.So_tin_chi, dm.ID_bm, " &
+                "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so " &
+                "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop",
+                P("@k", mKy_dang_ky))
+            dt.Columns.Add("Tu_ngay", GetType(Date)) : dt.Columns.Add("Den_ngay", GetType(Date))
+            For d As Integer = 0 To 6 : dt.Columns.Add("Thu_" & d, GetType(String)) : Next
+            Dim scope As New HashSet(Of Integer)(bllLopTinChi.GetListLopTinChi.Select(Function(x) x.ID_lop_tc))
+            For Each r As DataRow In dt.Select()
+                Dim id As Integer = N(r("ID_lop_tc"))
+                If Not scope.Contains(id) Then r.Delete() : Continue For
+                Dim sks = listSuKien.Where(Function(x) x.ID_lop_tc = id AndAlso x.Tu_ngay > Date.MinValue).ToList
+                If sks.Count > 0 Then r("Tu_ngay") = sks.Min(Function(x) x.Tu_ngay) : r("Den_ngay") = sks.Max(Function(x) x.Den_ngay)
+                For Each g In listSuKien.Where(Function(x) x.ID_lop_tc = id AndAlso x.isXep AndAlso x.Thu <= 6).OrderBy(Function(x) x.Tiet).GroupBy(Function(x) x.Thu)
+                    r("Thu_" & g.Key) = String.Join(";", g.Select(Function(x) (x.Tiet + 1) & "-" & (x.Tiet + x.So_tiet) & If(x.So_phong = "", "", "," & x.So_phong)))
+                Next
+            Next
+            dt.AcceptChanges()
+            Return dt
         End Function
 
-        ' Sessions of the classes open to the administrative classes (comma list; "0" = all), by subject.
+        ' The credit classes open to the administrative classes (comma list; "0" = all), by subject, one row each: its lecturers,
+        ' placed sessions a week, administrative classes and one column Thu_0..Thu_6 per day holding the sessions placed then.
         Public Function LoadThoiKhoaBieu_SortByMon(ID_lops As String) As DataTable
             Dim keep As New HashSet(Of Integer)(If(ID_lops, "").Split(","c).Where(Function(x) IsNumeric(x) AndAlso CInt(x) > 0).Select(Function(x) CInt(x)))
-            Dim dt As DataTable = Lich(Function(s) keep.Count = 0 OrElse s.ID_lops.Any(Function(x) keep.Contains(x)))
-            dt.DefaultView.Sort = "Ten_mon, STT_lop, Thu, Tiet"
+            Dim dt As New DataTable
+            For Each c In {"ID_lop_tc", "ID_mon", "ID_bm", "ID_khoa", "STT_lop", "So_buoi_tuan"} : dt.Columns.Add(c, GetType(Integer)) : Next
+            For Each c In {"Ky_hieu", "Ten_mon", "Ten_lop_tc", "Ho_ten", "Ten_lop", "Thu_0", "Thu_1", "Thu_2", "Thu_3", "Thu_4", "Thu_5", "Thu_6"} : dt.Columns.Add(c, GetType(String)) : Next
+            dt.Columns.Add("isMonChung", GetType(Boolean))
+            Dim khoa As Dictionary(Of Integer, Integer) = Q("SELECT ID_bm, ID_khoa FROM dmBoMon").Rows.Cast(Of DataRow).ToDictionary(Function(r) N(r("ID_bm")), Function(r) N(r("ID_khoa")))
+            Dim lop As Dictionary(Of Integer, String) = Q("SELECT ID_lop, Ten_lop FROM STU_Lop").Rows.Cast(Of DataRow).ToDictionary(Function(r) N(r("ID_lop")), Function(r) Str(r("Ten_lop")))
+            For Each l In bllLopTinChi.GetListLopTinChi.Where(Function(x) keep.Count = 0 OrElse x.ID_lops.Any(Function(i) keep.Contains(i)))
+                Dim id As Integer = l.ID_lop_tc
+                Dim sks = listSuKien.Where(Function(s) s.ID_lop_tc = id).ToList
+                Dim r As DataRow = dt.Rows.Add(id, l.ID_mon, l.ID_khoa_mon, If(khoa.ContainsKey(l.ID_khoa_mon), khoa(l.ID_khoa_mon), 0), l.STT_lop, sks.Where(Function(s) s.isXep).Count,
+                    l.Ky_hieu, l.Ten_mon, l.Ten_lop_tc, String.Join(", ", sks.Select(Function(s) s.Ho_ten).Where(Function(h) h <> "").Distinct),
+                    String.Join(", ", l.ID_lops.Where(Function(i) lop.ContainsKey(i)).Select(Function(i) lop(i))))
+                r("isMonChung") = sks.Any(Function(s) s.isMonChung)
+                For Each sk In sks.Where(Function(s) s.isXep AndAlso s.Thu <= 6).OrderBy(Function(s) s.Tiet)
+                    Dim text As String = sk.Ten_lop_tc & vbCrLf & "Tiết: " & (sk.Tiet + 1) & "-" & (sk.So_tiet + sk.Tiet) & "(Tuần:" & sk.Tu_tuan_trong_dot & "-" & sk.Den_tuan_trong_dot & ")" & vbCrLf & "P: " & sk.So_phong
+                    r("Thu_" & sk.Thu) = If(IsDBNull(r("Thu_" & sk.Thu)), text, r("Thu_" & sk.Thu).ToString & vbCrLf & "-----------" & vbCrLf & text)
+                Next
+            Next
+            dt.DefaultView.Sort = "Ten_mon, STT_lop"
             Return dt.DefaultView.ToTable
         End Function
 
@@ -161,7 +199,8 @@ Namespace ESS.Bussines
 
         Private Shared Function ToanTruong(where As String, ParamArray ps() As SqlParameter) As DataTable
             Return Q("SELECT s.ID, s.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, s.Thu, s.Tiet, s.So_tiet, s.Tu_tuan, s.Den_tuan, s.Tu_ngay, s.Den_ngay, " &
-                "s.ID_phong, p.So_phong, s.ID_cb, gv.Ma_cb, gv.Ho_ten, dm.ID_bm, bm.Bo_mon, bm.ID_khoa, l.So_sv_max, " &
+                "s.ID_phong, p.So_phong, s.ID_cb, gv.Ma_cb, gv.Ho_ten, dm.ID_bm, bm.Bo_mon, bm.ID_khoa, l.So_sv_max, m.Ky_hieu_lop_tc, m.So_tin_chi AS So_tc, l.Ten_lop_hp AS Ten_lop_tc, " &
+                "CASE WHEN s.Thu >= 0 THEN CONCAT(N'Thứ ', s.Thu + 2, N', tiết ', s.Tiet + 1, '-', s.Tiet + s.So_tiet) ELSE '' END AS Thoi_gian, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so " &
                 "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                 "LEFT JOIN dmBoMon bm ON bm.ID_bm = dm.ID_bm LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb " &
