@@ -140,15 +140,15 @@ Public Class BusyTimeTests
     End Sub
 
     <Fact>
-    Public Sub KeHoachGiangDayLopTinChi_ListsTheOpenedPeriodsClasses_AddsOne_PrintsTheNotice_DeletesOne()
+    Public Sub KeHoachGiangDayLopTinChi_ListsThePeriodsClasses_PlansTheirWeeks_AddsOne_PrintsTheNotice_DeletesOne()
         Dim year As Integer = Date.Today.Year + 3
-        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & year & "-" & (year + 1) & "', 1)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & year & "-" & (year + 1) & "', 1, '" & year & "-09-03', '" & year & "-12-30')")
         Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa KG')")
         Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn KG', " & idKhoa & ")")
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'KG-M1', N'Môn kế hoạch', " & idBm & ")")
         Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Thuc_hanh, Ky_hieu_lop_tc) VALUES (" & idMon & ", " & ky & ", 3, 30, 15, N'KG-M1')")
         Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, So_sv_min, So_sv_max, Huy_lop) VALUES (" & monTc & ", N'KG-M1-01', 1, 20, 60, 0)")
-        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay) VALUES (" & lopTc & ", 2, 1, 3, 1, 15, '2029-09-03', '2029-12-16')")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay) VALUES (" & lopTc & ", 2, 1, 3, 1, 15, '" & year & "-09-03', '" & year & "-12-16')")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim tieuDe = NewId("INSERT INTO SYS_BaoCaoTieuDe (UserID, Tieu_de_Ten_truong) VALUES (N'" & gobjUser.UserID & "', N'TRƯỜNG THỬ KG')")
@@ -173,6 +173,9 @@ Public Class BusyTimeTests
                 Dim fg = frm.fg
                 fg.Row = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop_tc")) = "KG-M1-01")
                 Assert.Equal({"KG-M1", "3", "45", "60"}, {"Ky_hieu", "So_hoc_trinh", "Tong_tiet", "So_sv_max"}.Select(Function(c) Convert.ToString(fg(fg.Row, c))).ToArray())
+                frm.cmdLap_KeHoachTuDong.PerformClick()
+                Dim planned = Connect.SelectTable("SELECT So_tiet_tuan, Tu_ngay, Den_ngay FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc).Rows(0)
+                Assert.Equal({"5", "03/09/" & year, "02/11/" & year}, {CStr(planned(0)), CDate(planned(1)).ToString("dd/MM/yyyy"), CDate(planned(2)).ToString("dd/MM/yyyy")})
                 frm.cmdThemLopTinChi.PerformClick()
                 Assert.Equal("KG-M1 (N02)", Connect.ExecuteScalar("SELECT Ten_lop_hp FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc & " AND STT_lop = 2"))
                 frm.cmdPrint_GiayBao.PerformClick()
