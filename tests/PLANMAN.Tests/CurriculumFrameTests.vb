@@ -242,7 +242,7 @@ Public Class CurriculumFrameTests
     End Sub
 
     <Fact>
-    Public Sub KiemTraRangBuocHocPhan_ListsARegistrationWithoutItsCoRequisite_AndCancelsIt()
+    Public Sub KiemTraRangBuocHocPhan_ListsARegistrationWithoutItsCoRequisite_ExportsAndCancelsIt()
         Dim idSv As String = "00000000-0000-0000-0000-0000000000f2"
         Dim namHoc As String = (Date.Today.Year + 2) & "-" & (Date.Today.Year + 3)
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ RB')")
@@ -260,7 +260,14 @@ Public Class CurriculumFrameTests
         Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (N'" & idSv & "', " & lopTc & ")")
         Try
             Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_KiemTraRangBuocHocPhan(), answer As New Dialogs("Yes")
+            Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "F-RangBuoc.xlsx")
+            Using frm As New lorlaVia_KiemTraRangBuocHocPhan(), answer As New ModalForms(
+                Sub(f)
+                    Dim box = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                    If box Is Nothing Then Return
+                    box.Text = file
+                    f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                End Sub, "Yes")
                 frm.Show()
                 frm.trvLop.trvLop.SelectedNode = FindNode(frm.trvLop.trvLop.Nodes, "HP-K1")
                 frm.cmbHoc_ky.SelectedIndex = 0
@@ -270,10 +277,15 @@ Public Class CurriculumFrameTests
                 Dim rows = CType(frm.grdLopTinChi.DataSource, DataView)
                 Assert.Equal(1, rows.Count)
                 Assert.Equal({"HP-SV1", "HP-M2", "Môn HP-M1"}, {rows(0)("Ma_sv"), rows(0)("Ky_hieu"), rows(0)("Ly_do")})
+                frm.cmdExportExcel.PerformClick()
+                Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                    Assert.Equal("HP-SV1", pkg.Workbook.Worksheets(1).Cells(2, 2).Text)
+                End Using
                 frm.chkAll.Checked = True
                 frm.cmdHuyDangKy.PerformClick()
             End Using
             Assert.True(CBool(Connect.ExecuteScalar("SELECT Huy_dang_ky FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & idSv & "'")))
+            IO.File.Delete(file)
         Finally
             Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & idSv & "'")
             Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
