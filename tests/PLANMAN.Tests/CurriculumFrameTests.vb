@@ -120,6 +120,15 @@ Public Class CurriculumFrameTests
         Return Enumerable.Range(0, view.RowCount).Where(Function(h) Convert.ToString(view.GetRowCellValue(h, field)) = value).DefaultIfEmpty(-1).First()
     End Function
 
+    ''' <summary>Types the file name into a save dialog and presses Save (other forms are left alone).</summary>
+    Private Shared Sub SaveAs(f As Form, file As String)
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+        Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then Return
+        box.Text = file
+        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+    End Sub
+
     <Fact>
     Public Sub MonTuongDuong_AddsEditsAndDeletesAnEquivalence()
         Dim m1 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TD-M1', N'Môn cũ', 3)")
@@ -262,12 +271,7 @@ Public Class CurriculumFrameTests
             Assert.True(Program.SignIn("admin"))
             Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "F-RangBuoc.xlsx")
             Using frm As New lorlaVia_KiemTraRangBuocHocPhan(), answer As New ModalForms(
-                Sub(f)
-                    Dim box = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                    If box Is Nothing Then Return
-                    box.Text = file
-                    f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
-                End Sub, "Yes")
+Sub(f) SaveAs(f, file), "Yes")
                 frm.Show()
                 frm.trvLop.trvLop.SelectedNode = FindNode(frm.trvLop.trvLop.Nodes, "HP-K1")
                 frm.cmbHoc_ky.SelectedIndex = 0
