@@ -652,7 +652,8 @@ CREATE TABLE dbo.[MARK_TochucThiChiTiet_TC] (
     [Nam_hoc_diem] NVARCHAR(200),
     [So_bao_danh] NVARCHAR(50),
     [So_phach] NVARCHAR(50),
-    [Tui_so] NVARCHAR(50)
+    [Tui_so] NVARCHAR(50),
+    [OrderBy] INT
 )
 GO
 
@@ -845,8 +846,9 @@ CREATE TABLE dbo.[PLAN_BoMon] (
 )
 GO
 
+-- Lecturers planned for the second invigilator of exams (lorlaVia_CanBoCoiThi2_DuKien).
 CREATE TABLE dbo.[PLAN_CanBo_CoiThi2_DuKien] (
-    [ID_CB] NVARCHAR(50) NOT NULL PRIMARY KEY
+    [ID_cb] NVARCHAR(50) NOT NULL PRIMARY KEY
 )
 GO
 
@@ -1940,7 +1942,10 @@ CREATE TABLE dbo.[STU_DanhSach] (
     [ID_sv] NVARCHAR(50),
     [ToChuyenNganh] BIT DEFAULT 0,
     [ToKhongChuyenNganh] BIT DEFAULT 0,
-    [Trang_thai] INT
+    [Trang_thai] INT,
+    [Cu_tuyen] BIT DEFAULT 0,
+    [Dia_chi] BIT DEFAULT 0,
+    [Ngoai_ngan_sach] BIT DEFAULT 0
 )
 GO
 
@@ -1985,8 +1990,9 @@ CREATE TABLE dbo.[STU_DanhSachLopTinChi] (
     [So_tin_chi_LT] FLOAT,
     [So_tin_chi_TH] FLOAT,
     [Thong_tin_lich_hoc] NVARCHAR(MAX),
-    [Tinh_chat] INT,
-    [Tinh_chat_mon] INT
+    [Tinh_chat] NVARCHAR(200),
+    [Tinh_chat_mon] INT,
+    [So_tien_nop] FLOAT
 )
 GO
 

@@ -10,15 +10,18 @@ Public Class PlanTests
     End Function
 
     ' Acts once on each modal form that opens (act gets the form: a dialog the screen opens to ask for its settings),
-    ' then closes it when still open; notes each one's title and labels in seen.
+    ' then closes it when still open; notes each one's title and labels in seen. The act runs after the timer's tick,
+    ' so that the dialogs it opens in turn are answered too.
     Friend Shared Function OnModal(seen As List(Of String), Optional act As Action(Of Form) = Nothing) As Timer
         Dim tm As New Timer With {.Interval = 50}
         Dim done As New HashSet(Of Form)
         AddHandler tm.Tick, Sub()
                                 For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso done.Add(x)).ToList()
                                     seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                                    If act IsNot Nothing Then act(f)
-                                    If Not f.IsDisposed Then f.Close()
+                                    f.BeginInvoke(Sub()
+                                                      If act IsNot Nothing Then act(f)
+                                                      If Not f.IsDisposed AndAlso f.Visible Then f.Close()
+                                                  End Sub)
                                 Next
                             End Sub
         tm.Start()
@@ -112,6 +115,81 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' Merging the plans of one subject in two classes: both plans get the merged class, and the one without weekly periods
+    ' takes those of the one that has them.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_MergesTwoClassesPlansOfASubject()
+        Const namHoc As String = "2098-2099"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GH-M1', N'Môn ghép')")
+        Dim lops = {NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'GH-A', 98, 0)"), NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'GH-B', 98, 0)")}
+        Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & kms(0) & ", " & plan(2) & ", 6)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is lorlaVia_LuaChonLopMonHanhChinh Then
+                                                 CType(d, lorlaVia_LuaChonLopMonHanhChinh).chkAll.Checked = True
+                                                 CType(d, lorlaVia_LuaChonLopMonHanhChinh).btnLuu.PerformClick()
+                                             ElseIf d.Text = "Xác nhận" Then
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = kms(0))
+                frm.btnGhepLop.PerformClick()
+            End Using
+            Assert.Equal(4, seen.Count)
+            Dim idGhep = CInt(Connect.ExecuteScalar("SELECT ID_lop_ghep FROM Plan_LopGhep WHERE Ten_lop_ghep = N'GH-A_GH-B'"))
+            Assert.Equal(lops(0) & "," & lops(1), Connect.ExecuteScalar("SELECT ID_lops FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep))
+            Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachMon WHERE ID_lop_ghep = " & idGhep)))
+            Assert.Equal(6, CInt(Connect.ExecuteScalar("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & kms(1) & " AND ID_kh_tuan = " & plan(2))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_LopGhepChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM Plan_LopGhep WHERE Ten_lop_ghep = N'GH-A_GH-B'")
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' The specialisations' plan takes each class's subjects of the term from its curriculum, then lists them.
+    <Fact>
+    Public Sub KeHoachMonChuyenNganh_TakesTheTermsSubjectsFromTheCurriculum()
+        Dim nam = Date.Today.Year + 5
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN kế hoạch thử')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_chuyen_nganh) VALUES (" & idCn & ")")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'CN-M1', N'Môn chương trình')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 30, 15, 3), (" & idDt & ", " & idMon & ", 2, 30, 0, 2)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, ID_chuyen_nganh, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'CN-LOP1', " & idDt & ", " & idCn & ", 31, N'" & nam & "-" & (nam + 4) & "', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmKeHoachMonChuyenNganh(), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = nam
+                frm.cmbHocKy.SelectedValue = 1
+                frm.btnLoad.PerformClick()
+                frm.btnDongBo.PerformClick()
+                frm.btnLoad.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.DataRowCount).Single()
+                Assert.Equal({"Môn chương trình", "CN-LOP1", "45"}, {view.GetRowCellValue(h, "Ten_mon"), view.GetRowCellValue(h, "Ten_lop"), view.GetRowCellValue(h, "Con_lai")})
+                Assert.Equal(2, answer.Seen.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+        End Try
+    End Sub
+
     ' The year plan: a symbol per class and week, chosen over the selected week cells, saved and printed per class.
     <Fact>
     Public Sub LapKeHoachNam_MarksSelectedWeeksOfAClass_SavesAndPrintsThem()
@@ -153,6 +231,40 @@ Public Class PlanTests
             Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
             Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Copying a class's year plan to the ticked classes of its level, intake and specialisation.
+    <Fact>
+    Public Sub KeHoachNam_SaoChepTheoLop_CopiesAClassesWeeksToTheTickedClasses()
+        Const namHoc As String = "2088-2089"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ sao chép')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN sao chép')")
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'T', N'Thi thử')")
+        Dim lops = {"SC-A", "SC-B"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, Ra_truong) VALUES (N'" & t & "', " & idHe & ", 88, " & idCn & ", 0)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & lops(0) & ", " & plan(1) & ", " & idKyHieu & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmKeHoachNam_SaoChepTheoLop(),
+                  answer = OnModal(seen, Sub(d)
+                                             If d Is frm Then
+                                                 frm.chkAll1.Checked = True
+                                                 frm.cmdCopy.PerformClick()
+                                             End If
+                                         End Sub)
+                frm.ShowDialog(lops(0), namHoc)
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal(idKyHieu, CInt(Connect.ExecuteScalar("SELECT ID_ky_hieu FROM PLAN_KeHoachLop WHERE ID_lop = " & lops(1) & " AND ID_kh_tuan = " & plan(1))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
             DeleteTermPlan(namHoc)
         End Try
     End Sub

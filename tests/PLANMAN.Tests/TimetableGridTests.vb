@@ -75,21 +75,27 @@ Public Class TimetableGridTests
             DropPlan(ids)
         End Try
     End Sub
+    ' The page texts of a report: of the preview window a print button left open (which is closed), or of a modal one.
+    Friend Shared Function ReportTexts(Optional f As Form = Nothing) As List(Of String)
+        f = If(f, Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last())
+        Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
+        If Not f.Modal Then f.Close()
+        Return report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(x) x.Text).ToList()
+    End Function
+
     ' Answers the modal dialogs that open while a test presses buttons: pick(form) fills and confirms the one it knows (True);
     ' a report preview gives its page texts to Texts; the rest are closed.
     Friend Class Modals
         Implements IDisposable
-        Public ReadOnly Texts As New List(Of String)
+        Public ReadOnly Texts As New List(Of String), Seen As New List(Of String)
         Private ReadOnly mTimer As New Timer With {.Interval = 50}
         Private ReadOnly mDone As New HashSet(Of Form)
 
         Public Sub New(Optional pick As Func(Of Form, Boolean) = Nothing)
             AddHandler mTimer.Tick, Sub()
                                         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso mDone.Add(x)).ToList()
-                                            If TypeOf f Is DevExpress.XtraReports.UI.ReportPreviewForm Then
-                                                Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
-                                                Texts.AddRange(report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(x) x.Text))
-                                            End If
+                                            Seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                            If TypeOf f Is DevExpress.XtraReports.UI.ReportPreviewForm Then Texts.AddRange(ReportTexts(f))
                                             f.BeginInvoke(New MethodInvoker(Sub()
                                                                                 If pick Is Nothing OrElse Not pick(f) Then f.Close()
                                                                             End Sub))
@@ -147,6 +153,38 @@ Public Class TimetableGridTests
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & bm)
             Connect.Execute("DELETE FROM PLAN_KeHoachTuan_Lock WHERE ID_kh_tuan = " & ids(2))
+            DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub ThoiKhoaBieuTheoDot_ShowsThePeriodsCreditClassesWithTheirTimesAndStudyWeeks()
+        Dim ids = MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_ngay = '2030-09-06' WHERE ID_lop_tc = " & tc(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New Modals(Function(f)
+                                               Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
+                                               If o Is Nothing Then Return False
+                                               o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030
+                                               o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
+                                               Return True
+                                           End Function)
+                    frm.cmdMo.PerformClick()
+                End Using
+                Dim fg = frm.fg
+                Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CInt(fg(i, "ID_lop_tc")) = tc(3))
+                Assert.Equal({"TKB-TC", "TKB-TC.1", "P-TKB", "Thứ 3(T1-3)"}, {"Ky_hieu", "Ten_lop_tc", "Phong_hoc", "Thoi_gian"}.Select(Function(c) CStr(fg(r, c))))
+                Dim week = Function(n As Integer) Enumerable.Range(0, fg.Cols.Count).Single(Function(c) CStr(fg(2, c)) = CStr(n))
+                Assert.Equal("H", fg(r, week(1)))
+                Assert.Equal(DBNull.Value, fg(r, week(2)))
+                Assert.Equal("Lớp sinh hoạt", fg(1, week(2) + 1))
+                Assert.Equal("TKB-L1", fg(r, week(2) + 1))
+            End Using
+        Finally
+            TimetableScreenTests.DropCreditClass(tc)
             DropPlan(ids)
         End Try
     End Sub

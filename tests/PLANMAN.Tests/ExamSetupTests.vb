@@ -1,0 +1,220 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Exam organisation set-up: the exam periods of a term, and what is assigned to them.
+<Collection("Program")>
+Public Class ExamSetupTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    <Fact>
+    Public Sub DotThiTheoKy_AddsEditsAndDeletesAnExamPeriod()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim namHoc As String = year & "-" & (year + 1)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DotThiTheoKy()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = 0
+                Dim seen = CatalogueScreenTests.Through(Of lorlaVia_DotThi)(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn4),
+                    Sub(d)
+                        d.cmbHoc_ky.SelectedValue = 2
+                        d.cmbNam_hoc.SelectedValue = year
+                        d.nrDotThi.Value = 3
+                        d.nrLanThi.Value = 1
+                        d.cmbID_nguon_du_lieu.SelectedIndex = 1
+                        d.txtMo_ta.Text = "Đợt thi thử"
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Contains(seen, Function(s) s.Contains("Thành công"))
+                Assert.Equal("Đợt thi thử", view.GetRowCellValue(0, "Mo_ta"))
+                Dim id = CInt(view.GetRowCellValue(0, "ID_dot_thi"))
+                view.FocusedRowHandle = 0
+                CatalogueScreenTests.Through(Of lorlaVia_DotThi)(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn5), Sub(d)
+                                                                                                                      Assert.Equal(3D, d.nrDotThi.Value)
+                                                                                                                      d.nrLanThi.Value = 2
+                                                                                                                      d.btnLuu.PerformClick()
+                                                                                                                  End Sub)
+                Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT Lan_thi FROM TCT_DotThi WHERE ID_dot_thi = " & id)))
+                Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi) VALUES (" & id & ")")
+                Using answer As New Dialogs("Yes")
+                    CatalogueScreenTests.PressCell(view, frm.GridColumn6)
+                End Using
+                Assert.Equal(0, CInt(view.GetRowCellValue(0, "ID_dot_thi")))
+                Assert.Equal(0, Connect.SelectTable("SELECT * FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & id).Rows.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi IN (SELECT ID_dot_thi FROM TCT_DotThi WHERE Nam_hoc = N'" & namHoc & "')")
+            Connect.Execute("DELETE FROM TCT_DotThi WHERE Nam_hoc = N'" & namHoc & "'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HinhThucThi_Mon_TakesTheSubjectsDefaultForm_AndSavesTheChosenOne()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim viet = NewId("INSERT INTO dmHinhThucThi (Ten_hinh_thuc, So_phut_thi) VALUES (N'Viết thử', 90)")
+        Dim vanDap = NewId("INSERT INTO dmHinhThucThi (Ten_hinh_thuc, So_phut_thi) VALUES (N'Vấn đáp thử', 15)")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ten_mon, Ky_hieu, ID_hinh_thuc_thi, So_phut_thi) VALUES (990021, N'Môn thi A', N'HT1', " & viet & ", 60), (990022, N'Môn thi B', N'HT2', NULL, NULL)")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, ID_hinh_thuc, So_phut_thi) VALUES (" & dot & ", 990021, 0, 0, 0, 0), (" & dot & ", 990022, 0, 0, 0, 0)")
+        Dim form = Function(mon As Integer) Connect.SelectTable("SELECT ID_hinh_thuc, So_phut_thi FROM TCT_DotThi_Mon WHERE ID_mon = " & mon).Rows(0)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_HinhThucThi_Mon(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = year
+                ' the period list is filled when the term changes
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.luDot.EditValue = dot
+                Assert.Equal(viet, CInt(form(990021)("ID_hinh_thuc")))
+                Assert.Equal(60, CInt(form(990021)("So_phut_thi")))
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).First(Function(h) Equals(view.GetRowCellValue(h, "ID_mon"), 990022))
+                view.FocusedColumn = frm.GridColumn3
+                view.ShowEditor()
+                view.ActiveEditor.EditValue = vanDap
+                view.CloseEditor()
+                frm.btnCapNhat.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Thành công"))
+                Assert.Equal(vanDap, CInt(form(990022)("ID_hinh_thuc")))
+                Assert.Equal(15, CInt(form(990022)("So_phut_thi")))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon IN (990021, 990022)" & vbCrLf &
+                            "DELETE FROM dmHinhThucThi WHERE ID_hinh_thuc IN (" & viet & ", " & vanDap & ")")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CanBoCoiThi2_DuKien_MovesTheTickedLecturersIntoThePlannedList_AndBack()
+        Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ten_dv) VALUES (N'Đơn vị coi thi')")
+        Dim ids = {"00000000-0000-0000-0000-0000000000e1", "00000000-0000-0000-0000-0000000000e2"}
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_dv) VALUES (N'" & ids(0) & "', N'CT-1', N'Cán bộ 1', " & dv & "), (N'" & ids(1) & "', N'CT-2', N'Cán bộ 2', " & dv & ")")
+        Dim rowOf = Function(view As DevExpress.XtraGrid.Views.Grid.GridView, id As String) Enumerable.Range(0, view.RowCount).Where(Function(h) CStr(view.GetRowCellValue(h, "ID_cb")) = id).DefaultIfEmpty(-1).First()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_CanBoCoiThi2_DuKien()
+                frm.Show()
+                frm.grvDanhSach_CB_ChuaChon.SetRowCellValue(rowOf(frm.grvDanhSach_CB_ChuaChon, ids(1)), "Chon", True)
+                frm.cmbThem.PerformClick()
+                Assert.Equal(ids(1), CStr(Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_CanBo_CoiThi2_DuKien")))
+                Assert.Equal(-1, rowOf(frm.grvDanhSach_CB_ChuaChon, ids(1)))
+                Assert.NotEqual(-1, rowOf(frm.grvDanhSach_CB_ChuaChon, ids(0)))
+                frm.grvDanhSachCB_DuocChon.SetRowCellValue(rowOf(frm.grvDanhSachCB_DuocChon, ids(1)), "Chon", True)
+                frm.cmdXoa.PerformClick()
+                Assert.Equal(0, frm.grvDanhSachCB_DuocChon.RowCount)
+                Assert.Equal(0, Connect.SelectTable("SELECT ID_cb FROM PLAN_CanBo_CoiThi2_DuKien").Rows.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_CanBo_CoiThi2_DuKien WHERE ID_cb LIKE N'00000000-0000-0000-0000-0000000000e%'" & vbCrLf &
+                            "DELETE FROM PLAN_GiaoVien WHERE Ma_cb LIKE N'CT-%'" & vbCrLf &
+                            "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_MakesTheScheduledShifts_AndTheUnitsInvigilatorSlots()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ten_dv, ID_dv_cha) VALUES (N'Đơn vị coi thi', 0)")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (92, N'Ca thi thử')" & vbCrLf &
+                        "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (93, 92, N'7 giờ 00')" & vbCrLf &
+                        "INSERT INTO dmMonHoc (ID_mon, Ten_mon) VALUES (990031, N'Môn coi thi')")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", 990031, 1, 0)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", N'990031', 1, 0)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990031', 1, 0, '" & year & "-12-10', 93)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien(), answer As New Dialogs()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                frm.luDot.EditValue = dot
+                Dim shift = Connect.SelectTable("SELECT ID_gan_cb, Ngay_thi FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & " AND Tiet = 93")
+                Assert.Equal(New Date(year, 12, 10), CDate(shift.Rows(0)("Ngay_thi")))
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).First(Function(r) Equals(view.GetRowCellValue(r, "ID_gan_cb"), shift.Rows(0)("ID_gan_cb")))
+                view.FocusedRowHandle = h
+                view.SetRowCellValue(h, "DK." & dv, 2)
+                Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet c JOIN TCT_DotThi_CanBoCoiThiDuKienDonVi d ON d.ID_gan_du_kien = c.ID_gan_du_kien WHERE d.ID_dv = " & dv)))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet WHERE ID_gan_du_kien IN (SELECT ID_gan_du_kien FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & ")" & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon = 990031" & vbCrLf &
+                            "DELETE FROM dmGioThi WHERE Tiet = 93" & vbCrLf &
+                            "DELETE FROM dmCaHoc WHERE Ca = 92" & vbCrLf &
+                            "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChiaSoLuongPhong_CountsASubjectsCandidates_AndDividesThemIntoRoomsOfTheTypedCapacity()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop) VALUES (N'CP-LOP')")
+        Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (Ten_lop_hp) VALUES (N'CP-LHP')")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ten_mon, So_phut_thi) VALUES (990041, N'Môn chia phòng', 90)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, ID_lop_tc, ID_nguon_du_lieu) VALUES (" & dot & ", 990041, 0, 0, " & loptc & ", 0)")
+        For i As Integer = 1 To 3
+            Dim sv = "00000000-0000-0000-0000-0000000000f" & i
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv) VALUES (N'" & sv & "', N'CP-SV" & i & "')" & vbCrLf &
+                            "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & lop & ", 0)" & vbCrLf &
+                            "INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky) VALUES (N'" & sv & "', " & loptc & ", 1, 0)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ChiaSoLuongPhong(), answers As New Timer With {.Interval = 50}
+                ' the confirmation is answered Yes, the capacity asked for is typed as 2
+                AddHandler answers.Tick, Sub()
+                                             For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                                 Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                 If box IsNot Nothing Then box.Text = "2"
+                                                 Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) {"Yes", "OK"}.Contains(x.Text.Replace("&", "")))
+                                                 If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                             Next
+                                         End Sub
+                answers.Start()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = year
+                ' the period list is filled when the term changes
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.luDot.EditValue = dot
+                Dim view = frm.grvDanhSach
+                Assert.Equal(1, view.RowCount)
+                Assert.Equal(3, CInt(view.GetRowCellValue(0, "Tong_so")))
+                view.FocusedRowHandle = 0
+                frm.mneChiaPhongTheoSoLuong.PerformClick()
+                Dim rooms = Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & " ORDER BY Ten_phong")
+                Assert.Equal({"P 1:2", "P 2:1"}, rooms.Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("Si_so")).ToArray())
+                Assert.Equal(2, frm.grvDanhSachPhong.RowCount)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM STU_DanhSach WHERE ID_lop = " & lop & vbCrLf &
+                            "DELETE FROM STU_HoSoSinhVien WHERE Ma_sv LIKE N'CP-SV%'" & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon = 990041" & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM STU_Lop WHERE ID_lop = " & lop)
+        End Try
+    End Sub
+End Class
