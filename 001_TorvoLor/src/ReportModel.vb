@@ -17,7 +17,7 @@ Public NotInheritable Class ReportModel
         HeaderTable = New Dictionary(Of String, CellReport)
     End Sub
 
-    Public Shared Sub GetReportHeader(ByVal ID_dv As String, ByVal UserID As Integer)
+    Public Shared Sub GetReportHeader(ByVal ID_dv As String, ByVal UserID As String)
         Dim bc As New BaoCaoTieuDe_Bussines(ID_dv, UserID)
         If bc.Count = 0 Then Exit Sub
         With bc.BaoCaoTieuDe(0)

@@ -82,7 +82,7 @@ Public Class SettingsTests
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ quy định thử')")
         Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa quy định thử')")
         Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'2090-2091', 1)")
-        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Ra_truong) VALUES (N'ST-L46', " & idHe & ", " & idKhoa & ", 46, 0), (N'ST-L47', " & idHe & ", " & idKhoa & ", 47, 0)")
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, Khoa_hoc, Ra_truong) VALUES (N'ST-L46', " & idHe & ", " & idKhoa & ", 0, 46, 0), (N'ST-L47', " & idHe & ", " & idKhoa & ", 0, 47, 0)")
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach()

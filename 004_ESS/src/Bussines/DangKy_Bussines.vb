@@ -276,9 +276,9 @@ Namespace ESS.Bussines
         Public Function ThongkeSinhvienDaDangky(Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String, Ky_dang_kys As String, So_hoc_trinh As Object) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@min", N(So_hoc_trinh))}
             Dim w = Scope(ps, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops)
-            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, c.Ten_lop, COUNT(DISTINCT m.ID_mon) AS So_mon, SUM(m.So_tin_chi) AS So_tin_chi FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv " &
-                     "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop JOIN STU_DanhSachLopTinChi d ON d.ID_sv = ds.ID_sv JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
-                     "WHERE " & w & " AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ") GROUP BY hs.ID_sv, hs.Ma_sv, hs.Ho_ten, c.Ten_lop HAVING SUM(m.So_tin_chi) >= @min ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
+            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, c.Khoa_hoc, he.Ten_he, k.Ten_khoa, COUNT(DISTINCT m.ID_mon) AS So_mon, SUM(m.So_tin_chi) AS So_tin_chi FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv " &
+                     "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN dmHe he ON he.ID_he = c.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = c.ID_khoa JOIN STU_DanhSachLopTinChi d ON d.ID_sv = ds.ID_sv JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
+                     "WHERE " & w & " AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ") GROUP BY hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, c.Khoa_hoc, he.Ten_he, k.Ten_khoa HAVING SUM(m.So_tin_chi) >= @min ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
 
         ' The same, listing each registered class (for the practice-theory split print).
@@ -294,7 +294,7 @@ Namespace ESS.Bussines
         Public Function ThongkeSinhvienChuaDangky(Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String, Ky_dang_kys As String) As DataTable
             Dim ps As New List(Of SqlParameter)
             Dim w = Scope(ps, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops)
-            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop " &
+            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, k.Ten_khoa FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN dmKhoa k ON k.ID_khoa = c.ID_khoa " &
                      "WHERE " & w & " AND NOT EXISTS (SELECT 1 FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
                      "WHERE d.ID_sv = ds.ID_sv AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ")) ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function

@@ -1,0 +1,105 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Registration statistics: made from a registration period of the test year with one credit class of a
+' subject, and a class of two students of whom one registered.
+<Collection("Program")>
+Public Class StatisticsTests
+    Private Shared ReadOnly Year As Integer = Date.Now.Year + 5
+    Private Shared ReadOnly NamHoc As String = Year & "-" & (Year + 1)
+
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ''' <summary>The registration data; returns {period, subject, subject offer, credit class, class, faculty, programme, major}.</summary>
+    Private Shared Function NewRegistrations() As Integer()
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa thống kê')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ thống kê')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành thống kê', 0)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & NamHoc & "', 1)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TK01', N'Môn thống kê')")
+        Dim idMonTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & idMon & ", " & ky & ", 3)")
+        Dim idLopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop, ID_lop_lt) VALUES (" & idMonTc & ", N'TK-HP1', 0, 0)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'TK-LOP', " & idHe & ", " & idKhoa & ", " & idCn & ", 0, 45, 0)")
+        For Each sv In {"1|Nguyễn Văn An", "2|Trần Thị Bình"}
+            Dim p = sv.Split("|"c)
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'TK" & p(0) & "', N'TK" & p(0) & "', N'" & p(1) & "')")
+            Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'TK" & p(0) & "', " & idLop & ", 0)")
+        Next
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Ngay_dang_ky) VALUES (N'TK1', " & idLopTc & ", 0, GETDATE())")
+        Return {ky, idMon, idMonTc, idLopTc, idLop, idKhoa, idHe, idCn}
+    End Function
+
+    Private Shared Sub DeleteRegistrations(ids As Integer())
+        Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & ids(3))
+        Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & ids(4))
+        Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv IN (N'TK1', N'TK2')")
+        Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & ids(4))
+        Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ids(3))
+        Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & ids(2))
+        Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & ids(1))
+        Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ids(0))
+        Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & ids(5))
+        Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & ids(6))
+        Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & ids(7))
+    End Sub
+
+    ''' <summary>The texts on the pages of the report preview that is open now.</summary>
+    Private Shared Function PreviewTexts(f As DevExpress.XtraReports.UI.ReportPreviewForm) As List(Of String)
+        Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
+        Return report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(b) b.Text).ToList()
+    End Function
+
+    ''' <summary>Reads the texts of each report preview that opens as a dialog, then closes it.</summary>
+    Private Class PreviewReader
+        Implements IDisposable
+        Public ReadOnly Texts As New List(Of String)
+        Private ReadOnly mTimer As New Timer With {.Interval = 50}
+        Public Sub New()
+            AddHandler mTimer.Tick, Sub()
+                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                            Dim p = TryCast(f, DevExpress.XtraReports.UI.ReportPreviewForm)
+                                            If p IsNot Nothing Then Texts.AddRange(PreviewTexts(p))
+                                            f.Close()
+                                        Next
+                                    End Sub
+            mTimer.Start()
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            mTimer.Dispose()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub ThongKeDangKy_ListsRegisteredAndUnregisteredStudents_AndPrintsTheRegistered()
+        Dim ids = NewRegistrations()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKy()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                frm.luDot.EditValue = ids(0)
+                Dim tree = frm.trvLop.trvLop
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = ids(6))
+                frm.txtSo_hoc_trinh.Text = "0"
+                frm.mnuSinhvienDangKy.PerformClick()
+                Dim rows = CType(frm.grcDanhSach.DataSource, DataTable)
+                Assert.Equal("TK1", rows.Rows.Cast(Of DataRow)().Single()("Ma_sv"))
+                Assert.Equal(3, CInt(rows.Rows(0)("So_tin_chi")))
+                Using reader As New PreviewReader()
+                    frm.cmddsDaDangKy.PerformClick()
+                    Assert.Contains("Nguyễn Văn An", reader.Texts)
+                End Using
+                frm.mnuSinhvienChuaDangky.PerformClick()
+                rows = CType(frm.grcDanhSach.DataSource, DataTable)
+                Assert.Equal("TK2", rows.Rows.Cast(Of DataRow)().Single()("Ma_sv"))
+                Assert.Equal("Khoa thống kê", rows.Rows(0)("Ten_khoa"))
+            End Using
+        Finally
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+End Class
