@@ -3,7 +3,7 @@ Imports ESSConnect
 Imports PLANMAN
 
 ' Registration statistics: made from a registration period of the test year with one credit class of a
-' subject, and a class of two students of whom one registered.
+' subject, and a class of two students of whom one registered and the other cancelled.
 <Collection("Program")>
 Public Class StatisticsTests
     Private Shared ReadOnly Year As Integer = Date.Now.Year + 5
@@ -28,7 +28,7 @@ Public Class StatisticsTests
             Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'TK" & p(0) & "', N'TK" & p(0) & "', N'" & p(1) & "')")
             Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'TK" & p(0) & "', " & idLop & ", 0)")
         Next
-        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Ngay_dang_ky) VALUES (N'TK1', " & idLopTc & ", 0, GETDATE())")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Ly_do, Ngay_dang_ky) VALUES (N'TK1', " & idLopTc & ", 0, N'', GETDATE()), (N'TK2', " & idLopTc & ", 1, N'Trùng lịch', GETDATE())")
         Return {ky, idMon, idMonTc, idLopTc, idLop, idKhoa, idHe, idCn}
     End Function
 
@@ -99,6 +99,33 @@ Public Class StatisticsTests
                 Assert.Equal("Khoa thống kê", rows.Rows(0)("Ten_khoa"))
             End Using
         Finally
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThongKeDangKy_HuyDangKy_ListsAndPrintsTheCancelledRegistrations()
+        Dim ids = NewRegistrations()
+        Dim idTieuDe = NewId("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_ten_bo, Tieu_de_Ten_truong) VALUES (N'Bộ thử', N'Trường thử')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKy_HuyDangKy()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                Dim tree = frm.trvLop.trvLop
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = ids(6))
+                frm.optHuy_dang_ky.Checked = True
+                frm.cmdTongHop.PerformClick()
+                Dim rows = CType(frm.grdLopTinChi.DataSource, DataView)
+                Assert.Equal("TK2", rows.Cast(Of DataRowView)().Single()("Ma_sv"))
+                Using reader As New PreviewReader()
+                    frm.cmdPrint.PerformClick()
+                    Assert.Contains("Trùng lịch", reader.Texts)
+                End Using
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & idTieuDe)
             DeleteRegistrations(ids)
         End Try
     End Sub

@@ -181,7 +181,7 @@ Namespace ESS.Bussines
         ' Cancelled or withdrawn registrations of the term, one row per student and class.
         Public Function HienThi_ESSThongKeSVLopTinChi1(Hoc_ky As Integer, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String) As DataTable
             Dim ps As New List(Of SqlParameter)
-            Return Q("SELECT hs.Ma_sv, hs.Ho_ten, c.Ten_lop, l.Ten_lop_hp, m.Ky_hieu_lop_tc, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, d.Ly_do, " &
+            Return Q("SELECT hs.Ma_sv, hs.Ho_ten, c.Ten_lop, l.Ten_lop_hp, m.Ky_hieu_lop_tc, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, d.Ly_do, d.Huy_dang_ky, d.Rut_bot_hoc_phan, " &
                      "CASE WHEN d.Rut_bot_hoc_phan = 1 THEN N'Rút' ELSE N'Hủy' END AS Huy_rut_HP " & Src &
                      "WHERE (d.Huy_dang_ky = 1 OR d.Rut_bot_hoc_phan = 1) AND " & ScopeWhere(ps, Hoc_ky, Nam_hoc, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops) &
                      " ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
