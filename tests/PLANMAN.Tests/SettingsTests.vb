@@ -3,7 +3,7 @@ Imports ESSConnect
 Imports PLANMAN
 
 ' Parameter screens: a value edited in the grid is written back by the save button; the receipt settings
-' are changed per programme through the row's button.
+' are changed per programme through the row's button; a registration period's description is edited.
 <Collection("Program")>
 Public Class SettingsTests
     Private Shared Function NewId(sql As String) As Integer
@@ -115,6 +115,27 @@ Public Class SettingsTests
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
             Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TaoHocKyDangKy_SuaMoTa_ShowsAndSavesTheDescriptionOfTheChosenPeriod()
+        Dim namHoc = (Date.Now.Year + 5) & "-" & (Date.Now.Year + 6)
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Mo_ta_chi_tiet) VALUES (2, N'" & namHoc & "', 3, N'Mô tả cũ')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_TaoHocKyDangKy_SuaMoTa(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.cmbNam_hoc.SelectedValue = namHoc
+                frm.cmbDot.SelectedItem = "3"
+                Assert.Equal("Mô tả cũ", frm.txtMo_ta_chi_tiet.Text)
+                frm.txtMo_ta_chi_tiet.Text = "Đợt đăng ký bổ sung"
+                frm.cmdAdd.PerformClick()
+            End Using
+            Assert.Equal("Đợt đăng ký bổ sung", Connect.ExecuteScalar("SELECT Mo_ta_chi_tiet FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
     End Sub
 
