@@ -129,4 +129,36 @@ Public Class StatisticsTests
             DeleteRegistrations(ids)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ThongKeDangKyTinChi_ListsTheUnderfilledCreditClasses_AndCancelsTheTickedOne()
+        Dim ids = NewRegistrations()
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET So_sv_min = 5, So_sv_max = 40 WHERE ID_lop_tc = " & ids(3))
+        Connect.Execute("INSERT INTO PLAN_PhamViDangKyLop_TC (ID_lop_tc, ID_lop) VALUES (" & ids(3) & ", " & ids(4) & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKyTinChi_()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                Dim tree = frm.trvLop.trvLop
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = ids(6))
+                frm.optLopThieu.Checked = True
+                frm.cmdThongKe.PerformClick()
+                Dim rows = CType(frm.grcDanhSach.DataSource, DataTable)
+                Dim row = rows.Rows.Cast(Of DataRow)().Single()
+                Assert.Equal(1, CInt(row("So_sv_dang_ky")))
+                row("Chon") = True
+                Using answer As New Dialogs("OK")
+                    frm.cmdHuy.PerformClick()
+                End Using
+            End Using
+            Dim cls = Connect.SelectTable("SELECT Huy_lop, Ly_do FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ids(3)).Rows(0)
+            Assert.True(CBool(cls("Huy_lop")))
+            Assert.Contains("hủy lớp vì", cls("Ly_do").ToString())
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & ids(3))
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
 End Class

@@ -190,7 +190,7 @@ Namespace ESS.Bussines
         ' Classes of the term with registered counts; locLopHuy = only cancelled classes.
         Public Function HienThi_ESSLopSVDangKyTinChi(locLopHuy As Boolean, Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@hk", N(Hoc_ky)), P("@nh", If(Nam_hoc, "")), P("@huy", locLopHuy)}
-            Dim sql As String = "SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, l.ID_mon_tc, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, l.So_sv_min, l.So_sv_max, l.Huy_lop, l.Ly_do, " &
+            Dim sql As String = "SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop, m.Ky_dang_ky, l.STT_lop, l.ID_mon_tc, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, l.So_sv_min, l.So_sv_max, l.Huy_lop, l.Ly_do, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky FROM PLAN_LopTinChi_TC l " &
                 "JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                 "WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND (@huy = 0 OR l.Huy_lop = 1)"
