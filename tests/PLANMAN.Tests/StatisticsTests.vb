@@ -18,7 +18,7 @@ Public Class StatisticsTests
         Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa thống kê')")
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ thống kê')")
         Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành thống kê', 0)")
-        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & NamHoc & "', 1)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & NamHoc & "', 1, '" & Year & "-08-01', '" & Year & "-08-20')")
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TK01', N'Môn thống kê')")
         Dim idMonTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & idMon & ", " & ky & ", 3)")
         Dim idLopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop, ID_lop_lt) VALUES (" & idMonTc & ", N'TK-HP1', 0, 0)")
@@ -158,6 +158,32 @@ Public Class StatisticsTests
             Assert.Contains("hủy lớp vì", cls("Ly_do").ToString())
         Finally
             Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & ids(3))
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThongKeCoVanDuyetDangKy_ListsTheUnapprovedRegistrationsWithTheirAdvisor()
+        Dim ids = NewRegistrations()
+        Dim idMarkMon = NewId("INSERT INTO MARK_MonHoc (Ky_hieu, Ten_mon) VALUES (N'TK01', N'Môn thống kê')")
+        Connect.Execute("UPDATE PLAN_MonTinChi_TC SET ID_mon = " & idMarkMon & " WHERE ID_mon_tc = " & ids(2))
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'00000000-0000-0000-0000-0000000000f1', N'TK-CV', N'Cố vấn thử', 1)")
+        Connect.Execute("INSERT INTO SYS_NguoiDungCoVanHocTap (Ma_sv, UserName) VALUES (N'TK1', N'TK-CV'), (N'TK2', N'TK-CV')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeCoVanDuyetDangKy(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHocKy.SelectedValue = 1
+                frm.cmbNamHoc.SelectedValue = Year
+                frm.cmbDot.SelectedValue = ids(0)
+                frm.btnTongHop.PerformClick()
+                Dim row = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({"TK-CV", "TK1", "TK-HP1"}, {row("Ma_cb"), row("Ma_sv"), row("Ten_lop_hp")})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM SYS_NguoiDungCoVanHocTap WHERE UserName = N'TK-CV'")
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE Ma_cb = N'TK-CV'")
+            Connect.Execute("DELETE FROM MARK_MonHoc WHERE ID_mon = " & idMarkMon)
             DeleteRegistrations(ids)
         End Try
     End Sub
