@@ -91,8 +91,10 @@ Public Class CatalogueScreenTests
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_DanhSachDotDangKy()
                 frm.Show()
-                frm.cmbHoc_ky.SelectedValue = 2
                 frm.cmbNam_hoc.SelectedValue = year
+                ' the list is read when the term changes
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
                 Dim view = frm.grvDanhSach
                 Assert.Equal(0, CInt(view.GetRowCellValue(0, "Ky_dang_ky")))
                 view.FocusedRowHandle = 0
@@ -164,5 +166,97 @@ Public Class CatalogueScreenTests
             Assert.IsType(Of lorlaVia_ThamSoGiaoViens)(frm.tabGiaoVien.Controls.Cast(Of Control)().Single())
             Assert.Empty(frm.tabMonHoc.Controls)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChonLop_PrintsTheClassesOfTheChosenLevelAndIntake()
+        Dim he = CInt(Connect.ExecuteScalar("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ in lớp') SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc) VALUES (N'CL-A', " & he & ", 48), (N'CL-B', " & he & ", 48), (N'CL-C', " & he & ", 49)")
+        Dim file = IO.Path.Combine(Application.StartupPath, "temp0.xls")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ChonLop(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHe.SelectedValue = he
+                frm.cmbKhoaHoc.SelectedValue = 48
+                IO.File.Delete(file)
+                frm.cmdLop.PerformClick()
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim texts = pkg.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) c.Text)).ToList()
+                Assert.Contains("CL-A", texts)
+                Assert.Contains("CL-B", texts)
+                Assert.DoesNotContain("CL-C", texts)
+            End Using
+        Finally
+            For i As Integer = 0 To 20
+                IO.File.Delete(IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls"))
+            Next
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_he = " & he & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub GenBangVaCauTrucBang_MakesTheYearsTables_AndCopiesTheYearsRows()
+        ' the shipped settings split four tables by the years of the registration periods, one year more on each side
+        Dim year As Integer = Date.Today.Year + 4
+        Dim tables = Function() Connect.SelectTable("SELECT name FROM sys.tables").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)).ToLower()).ToList()
+        Dim before = tables()
+        Dim ky = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & year & "-" & (year + 1) & "', 1) SELECT @@IDENTITY"))
+        Dim montc = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky) VALUES (990051, " & ky & ") SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GenBangVaCauTrucBang(), answer As New Dialogs()
+                frm.Show()
+                frm.btnTachCauTrucBang.PerformClick()
+                frm.btnTachData.PerformClick()
+                Assert.Empty(answer.Seen)
+            End Using
+            Assert.Contains("plan_montinchi_tc_" & (year - 2001), tables())
+            Assert.Equal(montc, CInt(Connect.ExecuteScalar("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC_" & (year - 2000))))
+        Finally
+            For Each t In tables().Except(before)
+                Connect.Execute("DROP TABLE " & t)
+            Next
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf &
+                            "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DanhSachDotDangKy_LocksUnlocksAndBacksUpAPeriodsRegistrations()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim ky = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (2, N'" & year & "-" & (year + 1) & "', 1) SELECT @@IDENTITY"))
+        Dim montc = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky) VALUES (990071, " & ky & ") SELECT @@IDENTITY"))
+        Dim loptc = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc) VALUES (" & montc & ") SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (N'BK-SV', " & loptc & ")")
+        Dim locked = Function() CBool(Connect.ExecuteScalar("SELECT lock_ds_lop FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky))
+        Dim copy As String = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhSachDotDangKy(), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = year
+                ' the list is read when the term changes
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
+                Dim view = frm.grvDanhSach
+                For Each column In {frm.GridColumn20, frm.GridColumn21, frm.GridColumn18}
+                    view.FocusedRowHandle = 0
+                    PressCell(view, column)
+                    If column Is frm.GridColumn20 Then Assert.True(locked())
+                Next
+                Assert.False(locked())
+            End Using
+            copy = CStr(Connect.ExecuteScalar("SELECT Ten_bang_backup FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky))
+            Assert.Equal("BK-SV", Connect.ExecuteScalar("SELECT ID_sv FROM " & copy))
+        Finally
+            If copy IsNot Nothing Then Connect.Execute("DROP TABLE " & copy)
+            Connect.Execute("DELETE FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky & vbCrLf &
+                            "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf &
+                            "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
     End Sub
 End Class

@@ -120,6 +120,15 @@ Public Class CurriculumFrameTests
         Return Enumerable.Range(0, view.RowCount).Where(Function(h) Convert.ToString(view.GetRowCellValue(h, field)) = value).DefaultIfEmpty(-1).First()
     End Function
 
+    ''' <summary>Types the file name into a save dialog and presses Save (other forms are left alone).</summary>
+    Private Shared Sub SaveAs(f As Form, file As String)
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+        Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then Return
+        box.Text = file
+        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+    End Sub
+
     <Fact>
     Public Sub MonTuongDuong_AddsEditsAndDeletesAnEquivalence()
         Dim m1 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TD-M1', N'Môn cũ', 3)")
@@ -242,7 +251,7 @@ Public Class CurriculumFrameTests
     End Sub
 
     <Fact>
-    Public Sub KiemTraRangBuocHocPhan_ListsARegistrationWithoutItsCoRequisite_AndCancelsIt()
+    Public Sub KiemTraRangBuocHocPhan_ListsARegistrationWithoutItsCoRequisite_ExportsAndCancelsIt()
         Dim idSv As String = "00000000-0000-0000-0000-0000000000f2"
         Dim namHoc As String = (Date.Today.Year + 2) & "-" & (Date.Today.Year + 3)
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ RB')")
@@ -260,7 +269,9 @@ Public Class CurriculumFrameTests
         Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (N'" & idSv & "', " & lopTc & ")")
         Try
             Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_KiemTraRangBuocHocPhan(), answer As New Dialogs("Yes")
+            Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "F-RangBuoc.xlsx")
+            Using frm As New lorlaVia_KiemTraRangBuocHocPhan(), answer As New ModalForms(
+Sub(f) SaveAs(f, file), "Yes")
                 frm.Show()
                 frm.trvLop.trvLop.SelectedNode = FindNode(frm.trvLop.trvLop.Nodes, "HP-K1")
                 frm.cmbHoc_ky.SelectedIndex = 0
@@ -270,10 +281,15 @@ Public Class CurriculumFrameTests
                 Dim rows = CType(frm.grdLopTinChi.DataSource, DataView)
                 Assert.Equal(1, rows.Count)
                 Assert.Equal({"HP-SV1", "HP-M2", "Môn HP-M1"}, {rows(0)("Ma_sv"), rows(0)("Ky_hieu"), rows(0)("Ly_do")})
+                frm.cmdExportExcel.PerformClick()
+                Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                    Assert.Equal("HP-SV1", pkg.Workbook.Worksheets(1).Cells(2, 2).Text)
+                End Using
                 frm.chkAll.Checked = True
                 frm.cmdHuyDangKy.PerformClick()
             End Using
             Assert.True(CBool(Connect.ExecuteScalar("SELECT Huy_dang_ky FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & idSv & "'")))
+            IO.File.Delete(file)
         Finally
             Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & idSv & "'")
             Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)

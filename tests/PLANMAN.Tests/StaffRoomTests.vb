@@ -193,4 +193,143 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
         End Try
     End Sub
+
+    ' The teaching coefficients of a year by class size: added, edited and deleted on their screen.
+    <Fact>
+    Public Sub HeSo_GiangDay_AddsEditsAndDeletesACoefficient()
+        Dim nam = Date.Today.Year - 5
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmHeSo_GiangDay()
+                frm.Show()
+                Dim heSo = Function() Connect.ExecuteScalar("SELECT He_so FROM TGQuyDoiHeSo WHERE Nam_hoc = N'" & nam & "-" & (nam + 1) & "' AND Tu_sinh_vien = 41")
+                frm.cmdAdd.PerformClick()
+                frm.txtTu_SV.Text = "41"
+                frm.txtDen_SV.Text = "80"
+                frm.txtHe_so.Text = "1.2"
+                frm.cmbNam_hoc.SelectedValue = nam
+                frm.cmdSave.PerformClick()
+                Assert.Equal(1.2, CDbl(heSo()))
+                Dim view = frm.grvDanhSach
+                Dim pick = Sub()
+                               view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "Tu_sinh_vien")) = 41)
+                               view.SelectRow(view.FocusedRowHandle)
+                           End Sub
+                pick()
+                frm.cmdEdit.PerformClick()
+                frm.txtHe_so.Text = "1.5"
+                frm.cmdSave.PerformClick()
+                Assert.Equal(1.5, CDbl(heSo()))
+                pick()
+                frm.cmdDelete.PerformClick()
+                Assert.Null(heSo())
+            End Using
+            Assert.Equal(2, seen.Count)
+        Finally
+            Connect.Execute("DELETE FROM TGQuyDoiHeSo WHERE Tu_sinh_vien = 41")
+        End Try
+    End Sub
+
+    ' A lecturer's subjects within the department: one added from the department's list, then removed.
+    <Fact>
+    Public Sub BoMon_GiaoVien_TheoMonHoc_GivesALecturerASubjectAndTakesItBack()
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn môn dạy')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'MD-M1', N'Môn dạy thử', " & idBm & ")")
+        Dim count = Function() CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'MD-CB1' AND ID_mon = " & idMon & " AND ID_bm = " & idBm))
+        Dim added, listed As Integer
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmBoMon_GiaoVien_TheoMonHoc(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       frm.grvDanhSachChon.FocusedRowHandle = 0
+                                                       frm.btnThemMon.PerformClick()
+                                                       added = count()
+                                                       listed = frm.grvDanhSach.DataRowCount
+                                                       frm.grvDanhSach.FocusedRowHandle = 0
+                                                       frm.btnXoaMon.PerformClick()
+                                                   End Sub)
+                frm.ShowDialog(idBm, "MD-CB1", "Giảng viên môn dạy")
+            End Using
+            Assert.Equal({1, 1, 0}, {added, listed, count()})
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'MD-CB1'")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+        End Try
+    End Sub
+
+    ' The search of the year-plan timetable: in a chosen week, the lecturers who teach and those who are free.
+    <Fact>
+    Public Sub TimKiem_FindsTheBusyAndTheFreeLecturersOfAWeek()
+        Const namHoc As String = "2082-2083"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TK-LOP1', 82, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TK-M1', N'Môn tìm kiếm')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TK-CB1', N'TK-CB1', N'Giảng viên bận', 1), (N'TK-CB2', N'TK-CB2', N'Giảng viên rỗi', 1)")
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, Ca_hoc) VALUES (" & idKhMon & ", " & plan(1) & ", 2, 1, 3, N'TK-CB1', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmTimKiem()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = plan(0)
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbTuan_thu.SelectedValue = plan(1)
+                Dim found = Function(opt As RadioButton)
+                                opt.Checked = True
+                                frm.cmdTimKiem.PerformClick()
+                                Return CType(frm.grdViewKetQua.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Ho_ten"))).ToList()
+                            End Function
+                Assert.Equal({"Giảng viên bận"}, found(frm.optGiao_vien_ban))
+                Dim free = found(frm.optGiao_vien_roi)
+                Assert.Contains("Giảng viên rỗi", free)
+                Assert.DoesNotContain("Giảng viên bận", free)
+            End Using
+            Assert.Empty(seen)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb IN (N'TK-CB1', N'TK-CB2')")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Automatic practice-room assignment: each practice group of the shift's plans gets a practice room that holds its class.
+    <Fact>
+    Public Sub PhanPhongHocThucHanh_GivesEachPracticeGroupARoomThatHoldsIt()
+        Const namHoc As String = "2080-2081"
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLoai = NewId("INSERT INTO dmLoaiPhong (Ten_loai_phong, Thuc_hanh) VALUES (N'Phòng máy thử', 1)")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua, ID_loai_phong) VALUES (N'TH-01', 30, " & idLoai & ")")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, Ra_truong) VALUES (N'TH-LOP1', 25, 0, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TH-M1', N'Môn thực hành')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_hanh, So_top) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 15, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmPhanPhongHocThucHanh()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbCa_hoc.SelectedIndex = 0
+                frm.cmdPhanphongTuDong.PerformClick()
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: Đã phân phòng tự động xong", "Thông báo: Đã lưu thành công "}, seen)
+            Assert.Equal(idPhong, CInt(Connect.ExecuteScalar("SELECT ID_phong FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon = " & idKhMon & " AND Top_thu = 1")))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmLoaiPhong WHERE ID_loai_phong = " & idLoai)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
 End Class

@@ -3,7 +3,7 @@ Imports ESSConnect
 Imports PLANMAN
 
 ' Subjects and classes: the subject dialog hands back what was typed in it, periods of each kind included; the class
-' list deletes a class and sends the listed ones out of school.
+' list deletes a class and sends the listed ones out of school; curriculum designs are added and deleted.
 <Collection("Program")>
 Public Class SubjectTests
     <Fact>
@@ -74,4 +74,73 @@ Public Class SubjectTests
         Next
         Return Nothing
     End Function
+
+    <Fact>
+    Public Sub ThietKe_ChuongTrinhDaoTao_AddsAndDeletesADesign()
+        Dim idCn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh, Ma_chuyen_nganh) VALUES (N'CN thiết kế', N'TK-CN') SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmThietKe_ChuongTrinhDaoTaoItem Then
+                                                           Dim item = CType(d, frmThietKe_ChuongTrinhDaoTaoItem)
+                                                           item.luID_chuyen_nganh.EditValue = idCn
+                                                           item.nrSo_hoc_ky.Value = 8
+                                                           item.nrSo_hoc_trinh.Value = 90
+                                                           item.btnCatNhat.PerformClick()
+                                                       ElseIf d.Text = "Xác nhận" Then
+                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                                       End If
+                                                   End Sub), frm As New frmThietKe_ChuongTrinhDaoTaoDanhSach()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                Dim press = Sub(column As DevExpress.XtraGrid.Columns.GridColumn)
+                                view.FocusedRowHandle = 0
+                                view.FocusedColumn = column
+                                view.ShowEditor()
+                                view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+                            End Sub
+                press(frm.GridColumn7)
+                Assert.Equal("CN thiết kế", view.GetRowCellValue(0, "Chuyen_nganh"))
+                Assert.Equal(90, CInt(view.GetRowCellValue(0, "So_hoc_trinh")))
+                press(frm.GridColumn9)
+                Assert.Equal(0, CInt(view.GetRowCellValue(0, "ID_dt")))
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_ChuongTrinhDaoTao WHERE ID_chuyen_nganh = " & idCn)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+        End Try
+    End Sub
+
+    ' Shifts shared out automatically: the ticked classes take the morning and the afternoon in turn.
+    <Fact>
+    Public Sub PhanBoCaHoc_SharesTheTickedClassesBetweenMorningAndAfternoon()
+        Dim id = Function(sql As String) CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+        Dim idHe = id("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ ca học')")
+        Dim idCn = id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN ca học')")
+        Dim idCs = id("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'CA-CS', N'Cơ sở ca học')")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (0, N'Sáng'), (1, N'Chiều')")
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_co_so_dt, Khoa_hoc, Ca_hoc, Ra_truong) VALUES (N'CA-A', " & idHe & ", " & idCn & ", " & idCs & ", 50, 0, 0), (N'CA-B', " & idHe & ", " & idCn & ", " & idCs & ", 50, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmPhanBoCaHoc()
+                frm.Show()
+                frm.chkAll.Checked = True
+                frm.btnTuDong.PerformClick()
+                Dim view = frm.grvDanhSach
+                Assert.Equal({"Sáng", "Chiều"}, Enumerable.Range(0, view.DataRowCount).Select(Function(h) CStr(view.GetRowCellValue(h, "Ten_ca"))))
+            End Using
+            Assert.Equal(1, seen.Count)
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT Ca_hoc FROM STU_Lop WHERE Ten_lop = N'CA-B'")))
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE Ten_lop IN (N'CA-A', N'CA-B')")
+            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca IN (0, 1)")
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class

@@ -31,7 +31,7 @@ Public Class TimetableGridTests
     End Function
 
     <Fact>
-    Public Sub LichNgoaiKhoaLop_ShowsTheClassEventsByDayPeriodAndWeek_AndAddsTheSelectedCells()
+    Public Sub LichNgoaiKhoaLop_ShowsTheClassEventsByDayPeriodAndWeek_AddsAndDeletesTheSelectedCells()
         Dim ids = MakePlan()
         Connect.Execute("INSERT INTO PLAN_SuKienKhacLopTinChi_TC (ID_lop, ID_kh, Tuan_thu, Ngay, Tu_tiet, Den_tiet, Noi_dung) VALUES (" & ids(4) & ", " & ids(0) & ", 2, '2091-09-12', 2, 3, N'Sinh hoạt lớp')")
         Try
@@ -65,7 +65,14 @@ Public Class TimetableGridTests
                     frm.cmdKeHoach.PerformClick()
                 End Using
                 Assert.Equal(CObj("Chào cờ"), fg(RowOf(fg, 2, 3), fg.Cols.IndexOf("T." & ids(1))))
+                ' and deletes the Wednesday event of week 2 by selecting one of its periods
+                fg.Select(RowOf(fg, 4, 4), w2)
+                Using answer As New Dialogs("Yes")
+                    frm.cmdDelete.PerformClick()
+                End Using
+                Assert.Equal(DBNull.Value, fg(RowOf(fg, 4, 3), w2))
             End Using
+            Assert.Equal(0, Connect.SelectTable("SELECT ID FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_lop = " & ids(4) & " AND Noi_dung = N'Sinh hoạt lớp'").Rows.Count)
             Dim added = Connect.SelectTable("SELECT Ngay, Tu_tiet, Den_tiet FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_lop = " & ids(4) & " AND Noi_dung = N'Chào cờ'")
             Assert.Equal(1, added.Rows.Count)
             Assert.Equal(New Date(2091, 9, 3), CDate(added.Rows(0)("Ngay")))
@@ -161,6 +168,10 @@ Public Class TimetableGridTests
         Dim ids = MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
         Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_ngay = '2030-09-06' WHERE ID_lop_tc = " & tc(3))
+        Dim khoa = CInt(Connect.ExecuteScalar("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa TKB') SELECT @@IDENTITY"))
+        Dim bm = CInt(Connect.ExecuteScalar("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn TKB', " & khoa & ") SELECT @@IDENTITY"))
+        Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE ID_mon = " & tc(1))
+        Dim tieuDe = CInt(Connect.ExecuteScalar("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_Ten_truong) VALUES (N'TRƯỜNG TKB') SELECT @@IDENTITY"))
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_ThoiKhoaBieuMain()
@@ -182,8 +193,17 @@ Public Class TimetableGridTests
                 Assert.Equal(DBNull.Value, fg(r, week(2)))
                 Assert.Equal("Lớp sinh hoạt", fg(1, week(2) + 1))
                 Assert.Equal("TKB-L1", fg(r, week(2) + 1))
+                frm.cmdIn.PerformClick()
+                Dim texts = ReportTexts()
+                Assert.Contains(texts, Function(t) t.Contains("THỜI KHÓA BIỂU HỌC KỲ 1, NĂM HỌC 2030-2031"))
+                Assert.Contains("TKB-TC.1", texts)
+                Assert.Contains("Thứ 3(T1-3)", texts)
+                Assert.Contains("Khoa TKB", texts)
             End Using
         Finally
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & tieuDe)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & bm)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & khoa)
             TimetableScreenTests.DropCreditClass(tc)
             DropPlan(ids)
         End Try
