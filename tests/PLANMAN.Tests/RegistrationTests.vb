@@ -173,6 +173,25 @@ Public Class RegistrationTests
     End Sub
 
     <Fact>
+    Public Sub MoKhoaTKB_Item_SavesARequestForTheChosenClassesWithTheirSubjects()
+        Dim k = MakeData()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New Dialogs("OK"), frm As New lorlaVia_DangKyMoKhoaTKB_Item(k("ky"), CStr(k("ltc")))
+                frm.Show()
+                frm.txtNoi_dung.Text = "Đổi phòng"
+                frm.btnLuu.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Hoàn thành"))
+            End Using
+            Dim r = Connect.SelectTable("SELECT ID_lop_tcs, Noi_dung, Ky_hieus, Ten_mons, ID_cb_yeu_cau FROM Plan_DangKyMoKhoaTKB WHERE Ky_dang_ky = " & k("ky")).Rows.Cast(Of DataRow)().Single()
+            Assert.Equal({CStr(k("ltc")), "Đổi phòng", "DK-M", "DK Cơ sở dữ liệu", gobjUser.UserID}, r.ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Finally
+            Connect.Execute("DELETE FROM Plan_DangKyMoKhoaTKB WHERE Ky_dang_ky = " & k("ky"))
+            Remove(k)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PhamVi_NarrowsFacultiesAndIntakesToTheChosenProgrammeType()
         Dim k = MakeData()
         Try
