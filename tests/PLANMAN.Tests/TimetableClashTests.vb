@@ -175,4 +175,20 @@ Public Class TimetableClashTests
             Remove(k)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub DeletingTheFocusedSubject_RemovesItWithItsClassesAndScope()
+        Dim k = MakePeriod()
+        Try
+            Using frm = OpenPeriod(), answer As New Dialogs("Yes")
+                frm.Del_HocPhan.PerformClick()
+                Assert.Equal(0, frm.grvHocPhanTC.RowCount)
+            End Using
+            For Each t In {"PLAN_MonTinChi_TC", "PLAN_LopTinChi_TC", "PLAN_PhamViDangKy_TC"}
+                Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM " & t & " WHERE ID_mon_tc = " & k("montc"))))
+            Next
+        Finally
+            Remove(k)
+        End Try
+    End Sub
 End Class

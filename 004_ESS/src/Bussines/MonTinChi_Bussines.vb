@@ -125,7 +125,6 @@ Namespace ESS.Bussines
             Next
             Xoa_ESSPhamViDangKy(ID_mon_tc)
             X("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = @m", P("@m", ID_mon_tc))
-            mList.RemoveAll(Function(m) m.ID_mon_tc = ID_mon_tc)
         End Sub
 
         ' True when the period already has this subject with these credits.
@@ -259,9 +258,6 @@ Namespace ESS.Bussines
             X("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = @l", P("@l", ID_lop_tc))
             X("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = @l", P("@l", ID_lop_tc))
             X("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = @l", P("@l", ID_lop_tc))
-            For Each m In mList
-                m.dsLopTinChi.RemoveAll(Function(l) l.ID_lop_tc = ID_lop_tc)
-            Next
         End Sub
 
         ' ---- registration scope ----
