@@ -272,4 +272,86 @@ Public Class PlanTests
             DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' The teaching notice of a term: the plans that have a lecturer, their theory periods converted by the class-size
+    ' coefficient of the year, printed for the departments.
+    <Fact>
+    Public Sub GiayBaoGiangDay_PrintsTheTermsLecturedPlansWithConvertedPeriods()
+        Const namHoc As String = "2084-2085"
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, So_sv, Ra_truong) VALUES (N'GB-LOP1', 84, 60, 0)")
+        Connect.Execute("INSERT INTO TGQuyDoiHeSo (Nam_hoc, Tu_sinh_vien, Den_sinh_vien, He_so) VALUES (N'" & namHoc & "', 1, 50, 1), (N'" & namHoc & "', 51, 100, 1.5)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GB-M1', N'Môn giấy báo')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'GB-CB1', N'GB-CB1', N'Giảng viên giấy báo', 1)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, N'GB-CB1'), (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 15, NULL)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As New List(Of String)
+            Using frm As New frmGiayBaoGiangDay(),
+                  answer = OnModal(seen, Sub(d) If TypeOf d Is DevExpress.XtraReports.UI.ReportPreviewForm Then texts.AddRange(PreviewTexts(d)))
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                Assert.Equal(1, CType(frm.fg.DataSource, DataView).Count)
+                frm.cmdPrint.PerformClick()
+            End Using
+            Assert.Equal(1, seen.Count)
+            Assert.Contains("Môn giấy báo", texts)
+            Assert.Contains("GB-LOP1", texts)
+            Assert.Contains(texts, Function(x) x = "45" OrElse x = "45.00")
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'GB-CB1'")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM TGQuyDoiHeSo WHERE Nam_hoc = N'" & namHoc & "'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
+    ' The year's teaching plan printed from the subject-plan screen for the chosen classes: their curriculum subjects of
+    ' the year with periods and lecturer.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_PrintsTheYearsTeachingPlanOfTheChosenClasses()
+        Const namHoc As String = "2078-2079"
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ in kế hoạch')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN in kế hoạch')")
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'IN-CS', N'Cơ sở in')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (" & idHe & ")")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'IN-M1', N'Môn in kế hoạch')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu) VALUES (" & idDt & ", " & idMon & ", 1)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_co_so_dt, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'IN-LOP1', " & idHe & ", " & idCn & ", " & idCs & ", " & idDt & ", 78, 0)")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'IN-CB1', N'IN-CB1', N'Nguyễn Văn In', 1)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, So_hoc_trinh, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 15, 3, N'IN-CB1')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As List(Of String)
+            Using answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is lorlaVia_LuaChonLopHanhChinh Then
+                                                 CType(d, lorlaVia_LuaChonLopHanhChinh).chkAll.Checked = True
+                                                 CType(d, lorlaVia_LuaChonLopHanhChinh).btnLuu.PerformClick()
+                                             ElseIf d.Text = "Nhập" Then
+                                                 If seen.Last().Contains("năm học") Then d.Controls.OfType(Of TextBox)().First().Text = namHoc
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub), frm As New frmKeHoachMonChiTietList_New()
+                frm.Show()
+                frm.barKeHoachGiangDayNamHoc.PerformClick()
+                texts = PreviewTexts()
+            End Using
+            Assert.Equal(4, seen.Count)
+            Assert.Contains("Môn in kế hoạch", texts)
+            Assert.Contains(texts, Function(t) t.Contains("IN-CB1 - In"))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'IN-CB1'")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class

@@ -141,8 +141,35 @@ Namespace ESS.Bussines
         End Function
 
         ' Teaching notices by department: each lecturer's plans of the term with their periods.
+        ' The teaching notice: per plan with a lecturer, actual and converted periods in the columns (and order) the screen lays
+        ' out. Theory and exercise periods are converted by the year's class-size coefficient (TGQuyDoiHeSo, else 1), practice
+        ' periods by the number of groups; Thoi_gian is the span of the plan's weeks.
         Public Function GiayBaoKeHoachGiangDayBoMon() As DataTable
-            Return Q(PlanRows & "AND km.ID_cb IS NOT NULL ORDER BY m.ID_bm, gv.Ho_ten, l.Ten_lop", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+            Dim src As DataTable = Q(PlanRows & "AND km.ID_cb IS NOT NULL ORDER BY m.ID_bm, gv.Ho_ten, l.Ten_lop", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+            Dim hs As DataTable = Q("SELECT Tu_sinh_vien, Den_sinh_vien, He_so FROM TGQuyDoiHeSo WHERE Nam_hoc = @nh", P("@nh", mNam_hoc))
+            Dim span As DataTable = Q("SELECT c.ID_kh_mon, MIN(w.Tu_ngay) AS Tu, MAX(w.Den_ngay) AS Den FROM PLAN_KehoachMonChiTiet c JOIN PLAN_KeHoachTuan w ON w.ID_kh_tuan = c.ID_kh_tuan " &
+                                      "JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = c.ID_kh_mon WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh GROUP BY c.ID_kh_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+            Dim dt As New DataTable
+            For Each c In "ID_he,ID_khoa,Khoa_hoc,ID_bm".Split(","c) : dt.Columns.Add(c, GetType(Integer)) : Next
+            dt.Columns.Add("Ten_mon", GetType(String)) : dt.Columns.Add("Ten_lop", GetType(String)) : dt.Columns.Add("So_sv", GetType(Integer))
+            For Each c In "So_tiet,LT,LT_quy_doi,TH,So_top,TH_quy_doi,BT,BT_quy_doi,BTL,BTL_quy_doi,Phu_dao,Thi_quy_doi,Tong_so_tiet_quy_doi".Split(","c) : dt.Columns.Add(c, GetType(Double)) : Next
+            dt.Columns.Add("Thoi_gian", GetType(String)) : dt.Columns.Add("Thuc_tap", GetType(Double)) : dt.Columns.Add("Ca_hoc", GetType(Integer))
+            For Each r As DataRow In src.Rows
+                Dim so_sv As Integer = N(r("So_sv")), k As Double = 1
+                For Each h As DataRow In hs.Rows
+                    If so_sv >= N(h("Tu_sinh_vien")) AndAlso so_sv <= N(h("Den_sinh_vien")) AndAlso IsNumeric(h("He_so")) Then k = CDbl(h("He_so")) : Exit For
+                Next
+                Dim lt As Double = Num(r("LT")), th As Double = Num(r("TH")), bt As Double = Num(r("BT")), btl As Double = Num(r("BTL")), top As Integer = Math.Max(N(r("So_top")), 1)
+                Dim w = span.Select("ID_kh_mon = " & N(r("ID_kh_mon")))
+                Dim thoi_gian As String = If(w.Length > 0 AndAlso IsDate(w(0)("Tu")), CDate(w(0)("Tu")).ToString("dd/MM/yyyy") & " - " & CDate(w(0)("Den")).ToString("dd/MM/yyyy"), "")
+                dt.Rows.Add(N(r("ID_he")), N(r("ID_khoa")), N(r("Khoa_hoc")), N(r("ID_bm")), Str(r("Ten_mon")), Str(r("Ten_lop")), so_sv, lt + th + bt + btl,
+                            lt, lt * k, th, top, th * top, bt, bt * k, btl, btl, 0, 0, lt * k + th * top + bt * k + btl, thoi_gian, Num(r("Thuc_tap")), N(r("Ca_hoc")))
+            Next
+            Return dt
+        End Function
+
+        Private Shared Function Num(v As Object) As Double
+            Return If(IsNumeric(v), CDbl(v), 0)
         End Function
 
         ' Spreads each plan of the classes (comma list; "0" = all) without weekly rows evenly over weeks Tu_tuan..Den_tuan of the year.
