@@ -354,4 +354,51 @@ Public Class PlanTests
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
+
+    ' A merged class saved from its dialog: lecturer, room and weeks kept, and its classes' plans marked as merged.
+    <Fact>
+    Public Sub LopGhep_SavesAMergedClassWithItsPlans()
+        Const namHoc As String = "2076-2077"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LG-M1', N'Môn lớp ghép')")
+        Dim lops = {"LG-A", "LG-B"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, So_sv, Ra_truong) VALUES (N'" & t & "', 20, 0)")).ToArray()
+        Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")).ToArray()
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'LG-P1', 60)")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'LG-CB1', N'LG-CB1', N'Giảng viên lớp ghép', 1)")
+        Dim ghep As New ESS.Objects.LopGhep With {.Ten_lop_ghep = "LG-A_LG-B", .Ten_mon = "Môn lớp ghép", .So_tiet = 30, .So_sv = 40}
+        For i As Integer = 0 To 1
+            ghep.LopGhepChiTiet.Add(New ESS.Objects.LopGhepChiTiet With {.ID_kh_mon = kms(i), .ID_lop = lops(i), .So_sv = 20, .Ten_lop = "LG-" & "AB"(i)})
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLopGhep(),
+                  answer = OnModal(seen, Sub(d)
+                                             If d IsNot frm Then Return
+                                             frm.txtSo_lop_HocPhan.Text = "1"
+                                             frm.txtSo_tiet_tuan.Text = "15"
+                                             frm.cmbID_cb.SelectedValue = "LG-CB1"
+                                             frm.cmbID_phong.SelectedValue = idPhong
+                                             frm.cmbTu_tuan.SelectedValue = plan(1)
+                                             frm.cmbDen_tuan.SelectedValue = plan(2)
+                                             frm.cmdSave.PerformClick()
+                                         End Sub)
+                frm.ShowDialog(plan(0), 1, namHoc, ghep, True)
+                Assert.True(frm.Save)
+            End Using
+            Assert.Equal(2, seen.Count)
+            Dim row = Connect.SelectTable("SELECT ID_lop_ghep, ID_cb, ID_phong, Tu_tuan, Den_tuan FROM PLAN_LopGhep WHERE Ten_lop_ghep = N'LG-A_LG-B'").Rows(0)
+            Assert.Equal({"LG-CB1", CStr(idPhong), CStr(plan(1)), CStr(plan(2))}, {CStr(row("ID_cb")), CStr(row("ID_phong")), CStr(row("Tu_tuan")), CStr(row("Den_tuan"))})
+            Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachMon WHERE ID_lop_ghep = " & CInt(row("ID_lop_ghep")))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_LopGhepChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM PLAN_LopGhep WHERE Ten_lop_ghep = N'LG-A_LG-B'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'LG-CB1'")
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
