@@ -401,4 +401,26 @@ Public Class PlanTests
             DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' The report layout options: the dialog's choices become the settings the print routine applies to the table rows.
+    <Fact>
+    Public Sub OptionSettingReport_KeepsTheChosenRowHeights()
+        Try
+            Dim seen As New List(Of String)
+            Using frm As New frmOptionSettingReport(),
+                  answer = OnModal(seen, Sub(d)
+                                             frm.btnReset.PerformClick()
+                                             frm.tgActiveDetail.EditValue = True
+                                             frm.nrHighDetail.Value = 40
+                                             frm.btnDuyet.PerformClick()
+                                         End Sub)
+                frm.ShowDialog()
+            End Using
+            Assert.True(mdlCommon.gOptionSettingReport.ActiveDetail)
+            Assert.False(mdlCommon.gOptionSettingReport.ActiveHeader)
+            Assert.Equal(40, mdlCommon.gOptionSettingReport.HighDetail)
+        Finally
+            mdlCommon.gOptionSettingReport = New OptionSettingReport()
+        End Try
+    End Sub
 End Class
