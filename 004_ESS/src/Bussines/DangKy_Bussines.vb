@@ -20,7 +20,7 @@ Namespace ESS.Bussines
         Public Function DanhSachLopDaDangKy(ID_sv As Object, Ky_dang_kys As String, Optional extra As String = "") As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@sv", Str(ID_sv))}
             Return Q("SELECT d.ID_sv, d.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop_tc, l.ID_mon_tc, ISNULL(l.ID_lop_lt, 0) AS ID_lop_lt, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, m.So_tin_chi, m.Ky_dang_ky, d.Duyet, d.Ngay_dang_ky, " &
-                     "d.Huy_dang_ky, ISNULL(d.Rut_bot_hoc_phan, 0) AS Rut_bot_hoc_phan, ISNULL(d.Hoc_lai, 0) AS Hoc_lai, ISNULL(d.So_tien_nop, 0) AS So_tien_nop, ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi x WHERE x.ID_lop_tc = l.ID_lop_tc AND ISNULL(x.Huy_dang_ky,0) = 0 AND ISNULL(x.Rut_bot_hoc_phan,0) = 0) AS Con_trong " &
+                     "d.Huy_dang_ky, ISNULL(d.Rut_bot_hoc_phan, 0) AS Rut_bot_hoc_phan, d.Hoc_lai, ISNULL(d.So_tien_nop, 0) AS So_tien_nop, ISNULL(l.So_sv_max, 0) - (SELECT COUNT(*) FROM STU_DanhSachLopTinChi x WHERE x.ID_lop_tc = l.ID_lop_tc AND ISNULL(x.Huy_dang_ky,0) = 0 AND ISNULL(x.Rut_bot_hoc_phan,0) = 0) AS Con_trong " &
                      "FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                      "WHERE d.ID_sv = @sv AND " & Registered & " AND m.Ky_dang_ky IN (" & InList("k", Ky_dang_kys, ps) & ") ORDER BY dm.Ten_mon", ps.ToArray)
         End Function
@@ -191,7 +191,7 @@ Namespace ESS.Bussines
         ' Cancelled or withdrawn registrations of the term, one row per student and class.
         Public Function HienThi_ESSThongKeSVLopTinChi1(Hoc_ky As Integer, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String) As DataTable
             Dim ps As New List(Of SqlParameter)
-            Return Q("SELECT hs.Ma_sv, hs.Ho_ten, c.Ten_lop, l.Ten_lop_hp, m.Ky_hieu_lop_tc, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, d.Ly_do, " &
+            Return Q("SELECT hs.Ma_sv, hs.Ho_ten, c.Ten_lop, l.Ten_lop_hp, m.Ky_hieu_lop_tc, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, d.Ly_do, d.Huy_dang_ky, d.Rut_bot_hoc_phan, " &
                      "CASE WHEN d.Rut_bot_hoc_phan = 1 THEN N'Rút' ELSE N'Hủy' END AS Huy_rut_HP " & Src &
                      "WHERE (d.Huy_dang_ky = 1 OR d.Rut_bot_hoc_phan = 1) AND " & ScopeWhere(ps, Hoc_ky, Nam_hoc, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops) &
                      " ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
@@ -200,7 +200,7 @@ Namespace ESS.Bussines
         ' Classes of the term with registered counts; locLopHuy = only cancelled classes.
         Public Function HienThi_ESSLopSVDangKyTinChi(locLopHuy As Boolean, Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@hk", N(Hoc_ky)), P("@nh", If(Nam_hoc, "")), P("@huy", locLopHuy)}
-            Dim sql As String = "SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, l.ID_mon_tc, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, l.So_sv_min, l.So_sv_max, l.Huy_lop, l.Ly_do, " &
+            Dim sql As String = "SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop, m.Ky_dang_ky, l.STT_lop, l.ID_mon_tc, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, l.So_sv_min, l.So_sv_max, l.Huy_lop, l.Ly_do, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky FROM PLAN_LopTinChi_TC l " &
                 "JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                 "WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND (@huy = 0 OR l.Huy_lop = 1)"
@@ -286,9 +286,9 @@ Namespace ESS.Bussines
         Public Function ThongkeSinhvienDaDangky(Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String, Ky_dang_kys As String, So_hoc_trinh As Object) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@min", N(So_hoc_trinh))}
             Dim w = Scope(ps, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops)
-            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, c.Ten_lop, COUNT(DISTINCT m.ID_mon) AS So_mon, SUM(m.So_tin_chi) AS So_tin_chi FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv " &
-                     "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop JOIN STU_DanhSachLopTinChi d ON d.ID_sv = ds.ID_sv JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
-                     "WHERE " & w & " AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ") GROUP BY hs.ID_sv, hs.Ma_sv, hs.Ho_ten, c.Ten_lop HAVING SUM(m.So_tin_chi) >= @min ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
+            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, c.Khoa_hoc, he.Ten_he, k.Ten_khoa, COUNT(DISTINCT m.ID_mon) AS So_mon, SUM(m.So_tin_chi) AS So_tin_chi FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv " &
+                     "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN dmHe he ON he.ID_he = c.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = c.ID_khoa JOIN STU_DanhSachLopTinChi d ON d.ID_sv = ds.ID_sv JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
+                     "WHERE " & w & " AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ") GROUP BY hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, c.Khoa_hoc, he.Ten_he, k.Ten_khoa HAVING SUM(m.So_tin_chi) >= @min ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
 
         ' The same, listing each registered class (for the practice-theory split print).
@@ -304,7 +304,7 @@ Namespace ESS.Bussines
         Public Function ThongkeSinhvienChuaDangky(Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String, Ky_dang_kys As String) As DataTable
             Dim ps As New List(Of SqlParameter)
             Dim w = Scope(ps, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops)
-            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop " &
+            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, k.Ten_khoa FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN dmKhoa k ON k.ID_khoa = c.ID_khoa " &
                      "WHERE " & w & " AND NOT EXISTS (SELECT 1 FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
                      "WHERE d.ID_sv = ds.ID_sv AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ")) ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
