@@ -252,7 +252,9 @@ Public Class CatalogueScreenTests
             Assert.Equal("BK-SV", Connect.ExecuteScalar("SELECT ID_sv FROM " & copy))
         Finally
             If copy IsNot Nothing Then Connect.Execute("DROP TABLE " & copy)
-            Connect.Execute("DELETE FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky & vbCrLf &
+            Connect.Execute("DELETE FROM Plan_ThongBao_NguoiNhan WHERE ID_thong_bao IN (SELECT ID_thong_bao FROM Plan_ThongBao WHERE Noi_dung LIKE N'%" & year & "-%')" & vbCrLf &
+                            "DELETE FROM Plan_ThongBao WHERE Noi_dung LIKE N'%" & year & "-%'" & vbCrLf &
+                            "DELETE FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky & vbCrLf &
                             "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
                             "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
                             "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf &
