@@ -173,8 +173,10 @@ Public Class StatisticsTests
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_ThongKeCoVanDuyetDangKy(), answer As New Dialogs()
                 frm.Show()
-                frm.cmbHocKy.SelectedValue = 1
                 frm.cmbNamHoc.SelectedValue = Year
+                ' the rounds are read when the term is picked (the screen opens on the last term used)
+                frm.cmbHocKy.SelectedValue = 2
+                frm.cmbHocKy.SelectedValue = 1
                 frm.cmbDot.SelectedValue = ids(0)
                 frm.btnTongHop.PerformClick()
                 Dim row = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
