@@ -189,4 +189,26 @@ Public Class StatisticsTests
             DeleteRegistrations(ids)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ThongKeDangKy_TheoLopHanhChinh_ListsTheTickedClassesStudentsWithTheirRegistrations()
+        Dim ids = NewRegistrations()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKy_TheoLopHanhChinh()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                frm.luDot.EditValue = ids(0)
+                Dim heNode = frm.trvLop.trvLop.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = ids(6))
+                heNode.Nodes(0).Nodes(0).Nodes(0).Checked = True
+                frm.cmdThongKe.PerformClick()
+                Dim rows = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().OrderBy(Function(r) r("Ma_sv")).ToList()
+                Assert.Equal({"TK1:Môn thống kê", "TK2:Môn thống kê"}, rows.Select(Function(r) r("Ma_sv") & ":" & r("Ten_mon").ToString()))
+                Assert.True(CBool(rows(1)("Huy_dang_ky")))
+            End Using
+        Finally
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
 End Class
