@@ -171,6 +171,48 @@ Public Class ExamOrganisationTests
     End Sub
 
     <Fact>
+    Public Sub ToChucThiChonPhong_OrganisesAClassExamInTheTickedRoom()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT04', N'Môn thi niên chế')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ thi thử')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa thi thử')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành thi thử', 0)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'TCT-NC', " & idHe & ", " & idKhoa & ", " & idCn & ", 9901, 45, N'" & NamHoc & "', 0)")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu) VALUES (9901, " & idMon & ", 1)")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TCT-201', 40)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiChonPhong(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = Year
+                Dim he = frm.TrvLop_ChuanHoa1.trvLop.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = idHe)
+                frm.TrvLop_ChuanHoa1.trvLop.SelectedNode = he.Nodes(0).Nodes(0).Nodes(0)
+                frm.cmbID_mon.SelectedValue = idMon
+                frm.cmbDot_thi.SelectedItem = "2"
+                frm.cmbLan_thi.SelectedItem = "1"
+                frm.cmbCap_tiet.SelectedItem = "3"
+                frm.dtpNgay_thi.Value = New Date(Year, 6, 10)
+                frm.dtpNgay_thi.Checked = True
+                CType(frm.grcPhong_thi.DataSource, DataView).Cast(Of DataRowView)().First(Function(r) CInt(r("ID_phong")) = idPhong)("Chon") = True
+                frm.btnSave.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("tổ chức thi thành công"))
+            End Using
+            Dim exam = Connect.SelectTable("SELECT t.ID_mon, t.Dot_thi, t.Cap_tiet, c.ID_phong FROM MARK_ToChucThi_NienChe t JOIN Mark_ToChucThiChiTiet_NienChe c ON c.ID_thi = t.ID_thi WHERE t.ID_lop = " & idLop)
+            Assert.Equal({idMon, 2, 3, idPhong}, exam.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CInt(v)))
+        Finally
+            Connect.Execute("DELETE FROM Mark_ToChucThiChiTiet_NienChe WHERE ID_thi IN (SELECT ID_thi FROM MARK_ToChucThi_NienChe WHERE ID_lop = " & idLop & ")")
+            Connect.Execute("DELETE FROM MARK_ToChucThi_NienChe WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9901")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ToChucThiDanhSach_AddsAnExamWithItsNumberedRooms()
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT01', N'Môn thi thử')")
         Try
