@@ -211,4 +211,29 @@ Public Class StatisticsTests
             DeleteRegistrations(ids)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TongHopHocLaiCaiThien_CountsTheRetakeAndImprovementRequestsOfThePeriod()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & NamHoc & "', 2, '" & Year & "-08-01', '" & Year & "-08-20')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TK02', N'Môn học lại')")
+        Connect.Execute("INSERT INTO STU_HocLaiCaiThien (ID_sv, ID_mon, Ky_dang_ky, IsHocLai) VALUES (N'TK1', " & idMon & ", " & ky & ", 1), (N'TK2', " & idMon & ", " & ky & ", 1), (N'TK3', " & idMon & ", " & ky & ", 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_TongHopHocLaiCaiThien()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = ky
+                frm.btnTongHop.PerformClick()
+                Dim row = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({2, 1, 3}, {CInt(row("Hoc_lai")), CInt(row("Hoc_cai_thien")), CInt(row("Tong_dang_ky"))})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_HocLaiCaiThien WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
 End Class
