@@ -236,4 +236,33 @@ Public Class StatisticsTests
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ThongKeDangKy_CoVanHocTap_CountsEachAdvisorsStudentsByApproval_AndListsTheApproved()
+        Dim ids = NewRegistrations()
+        Connect.Execute("UPDATE STU_DanhSachLopTinChi SET Duyet = 1 WHERE ID_sv = N'TK1'")
+        Connect.Execute("INSERT INTO SYS_NguoiDung (UserID, UserName, FullName) VALUES (N'00000000-0000-0000-0000-0000000000f2', N'TK-CV', N'Cố vấn thử')")
+        Connect.Execute("INSERT INTO SYS_NguoiDungCoVanHocTap (Ma_sv, UserName) VALUES (N'TK1', N'TK-CV'), (N'TK2', N'TK-CV')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKy_CoVanHocTap(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                frm.mnuCovanPheduyet.PerformClick()
+                Dim row = CType(frm.fg.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({"Cố vấn thử", "TK-LOP", "2", "1", "0"}, {row("FullName"), row("Ten_lop_hc"), row("So_sv_covan").ToString(), row("So_sv_duyet").ToString(), row("So_sv_chua_duyet").ToString()})
+                Dim tree = frm.trvLop.trvLop
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = ids(6))
+                frm.mnuSinhvienDaPheduyet.PerformClick()
+                Dim approved = CType(frm.fg.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({"TK1", "TK-HP1"}, {approved("Ma_sv"), approved("Lop_tin_chi")})
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM SYS_NguoiDungCoVanHocTap WHERE UserName = N'TK-CV'")
+            Connect.Execute("DELETE FROM SYS_NguoiDung WHERE UserName = N'TK-CV'")
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
 End Class

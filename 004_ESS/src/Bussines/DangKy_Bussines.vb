@@ -229,10 +229,10 @@ Namespace ESS.Bussines
     Public Class DuyetDangKySinhVien_Bussines
         Private Shared Function Ds(Hoc_ky As Integer, Nam_hoc As String, ID_lops As String, cond As String) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, ""))}
-            Return Q("SELECT hs.Ma_sv, hs.Ho_ten, c.Ten_lop, dm.Ky_hieu, dm.Ten_mon, l.Ten_lop_hp, m.So_tin_chi, d.Duyet, d.Ngay_dang_ky FROM STU_DanhSachLopTinChi d " &
+            Return Q("SELECT hs.Ma_sv, hs.Ho_ten, c.Ten_lop, dm.Ky_hieu, dm.Ten_mon, l.Ten_lop_hp, l.Ten_lop_hp AS Lop_tin_chi, m.So_tin_chi, d.Duyet, d.Ly_do, d.Ngay_dang_ky, N'' AS Ky_sinh_vien, N'' AS Ky_co_van FROM STU_DanhSachLopTinChi d " &
                      "JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky " &
                      "JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon JOIN STU_HoSoSinhVien hs ON hs.ID_sv = d.ID_sv JOIN STU_DanhSach ds ON ds.ID_sv = d.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop " &
-                     "WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND ISNULL(d.Huy_dang_ky,0) = 0 AND " & cond & " AND c.ID_lop IN (" & InList("lop", ID_lops, ps) & ") ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
+                     "WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND ISNULL(d.Huy_dang_ky,0) = 0 AND " & cond & " AND c.ID_lop IN (" & If(ID_lops.TrimStart().StartsWith("SELECT", StringComparison.OrdinalIgnoreCase), ID_lops, InList("lop", ID_lops, ps)) & ") ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
 
         Public Function ThongKe_SinhVienDaDuocPheDuyet(Hoc_ky As Integer, Nam_hoc As String, ID_lops As String) As DataTable
@@ -247,13 +247,14 @@ Namespace ESS.Bussines
             Return Ds(Hoc_ky, Nam_hoc, ID_lops, "ISNULL(d.Duyet,0) = 0")
         End Function
 
-        ' Per class of a faculty (0 = all): registered students approved / waiting / refused.
+        ' Per advisor and advised class of a faculty (0 = all): students advised, and those whose registrations of the term are approved / refused / waiting.
         Public Function ThongKe_DuyetDangKySinhVien(Hoc_ky As Integer, Nam_hoc As String, ID_khoa As Integer) As DataTable
-            Return Q("SELECT c.ID_lop, c.Ten_lop, COUNT(DISTINCT d.ID_sv) AS So_sv_dang_ky, COUNT(DISTINCT CASE WHEN d.Duyet = 1 THEN d.ID_sv END) AS Da_duyet, " &
-                     "COUNT(DISTINCT CASE WHEN ISNULL(d.Duyet,0) = 0 THEN d.ID_sv END) AS Chua_duyet, COUNT(DISTINCT CASE WHEN d.Duyet = -1 THEN d.ID_sv END) AS Khong_duyet FROM STU_DanhSachLopTinChi d " &
-                     "JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky " &
-                     "JOIN STU_DanhSach ds ON ds.ID_sv = d.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND ISNULL(d.Huy_dang_ky,0) = 0 AND (@k = 0 OR c.ID_khoa = @k) " &
-                     "GROUP BY c.ID_lop, c.Ten_lop ORDER BY c.Ten_lop", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@k", ID_khoa))
+            Return Q("SELECT u.UserName, u.FullName, c.Ten_lop AS Ten_lop_hc, COUNT(DISTINCT hs.ID_sv) AS So_sv_covan, COUNT(DISTINCT CASE WHEN r.Duyet = 1 THEN r.ID_sv END) AS So_sv_duyet, " &
+                     "COUNT(DISTINCT CASE WHEN r.Duyet = -1 THEN r.ID_sv END) AS So_sv_khong_duyet, COUNT(DISTINCT CASE WHEN ISNULL(r.Duyet,0) = 0 THEN r.ID_sv END) AS So_sv_chua_duyet " &
+                     "FROM SYS_NguoiDungCoVanHocTap cv JOIN SYS_NguoiDung u ON u.UserName = cv.UserName JOIN STU_HoSoSinhVien hs ON hs.Ma_sv = cv.Ma_sv JOIN STU_DanhSach ds ON ds.ID_sv = hs.ID_sv " &
+                     "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN (SELECT d.ID_sv, d.Duyet FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc " &
+                     "JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND ISNULL(d.Huy_dang_ky,0) = 0) r ON r.ID_sv = hs.ID_sv " &
+                     "WHERE (@k = 0 OR c.ID_khoa = @k) GROUP BY u.UserName, u.FullName, c.Ten_lop ORDER BY u.FullName, c.Ten_lop", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@k", ID_khoa))
         End Function
     End Class
 
