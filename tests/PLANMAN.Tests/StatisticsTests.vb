@@ -265,4 +265,30 @@ Public Class StatisticsTests
             DeleteRegistrations(ids)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ThongKeDangKy_TinChiDuBao_CountsTheRegisteredStudentsPerSubject_AndPrintsThem()
+        Dim ids = NewRegistrations()
+        Dim idTieuDe = NewId("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_ten_bo, Tieu_de_Ten_truong) VALUES (N'Bộ thử', N'Trường thử')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKy_TinChiDuBao()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                Dim tree = frm.trvLop.trvLop
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = ids(6))
+                frm.cmdTongHop.PerformClick()
+                Dim row = CType(frm.grdLopTinChi.DataSource, DataView).Cast(Of DataRowView)().Single()
+                Assert.Equal({"TK01", "1"}, {row("Ky_hieu"), row("So_sv_dang_ky").ToString()})
+                Using reader As New PreviewReader()
+                    frm.cmdPrint.PerformClick()
+                    Assert.Contains("Môn thống kê", reader.Texts)
+                End Using
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & idTieuDe)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
 End Class
