@@ -1885,6 +1885,51 @@ CREATE TABLE dbo.[PLAN_ThongKeSoLieuDuBao_Duỵet] (
 )
 GO
 
+CREATE TABLE dbo.[PLAN_THONGKE_SOLIEU_DUBAO_KEHOACH_MONTINCHI] (
+    [ID_kh_lop_tc] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_kh_tu_tuan] INT,
+    [ID_kh_den_tuan] INT,
+    [So_tiet_tuan] FLOAT,
+    [So_lop_tc] INT,
+    [Hoc_ky] INT,
+    [Nam_hoc] NVARCHAR(200),
+    [ID_mon] INT,
+    [So_hoc_trinh] FLOAT,
+    [Ly_thuyet] FLOAT
+)
+GO
+
+CREATE TABLE dbo.[PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH] (
+    [ID_lop] INT,
+    [ID_mon] INT,
+    [Hoc_ky] INT,
+    [Nam_hoc] NVARCHAR(200),
+    [Khoa_hoc] INT,
+    [So_sv_nganh1] INT,
+    [So_sv_hoc_lai_nganh1] INT,
+    [So_sv_du_dieu_kien_hoc_nganh1] INT,
+    [So_sv_nganh2] INT,
+    [So_sv_hoc_lai_nganh2] INT,
+    [So_sv_du_dieu_kien_hoc_nganh2] INT,
+    [Tong_so] INT,
+    [Dung_ky] BIT DEFAULT 0
+)
+GO
+
+CREATE TABLE dbo.[PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH_DACHON] (
+    [ID_lop] INT,
+    [ID_kh_lop_tc] INT,
+    [So_sv_nganh1] INT,
+    [So_sv_hoc_lai_nganh1] INT,
+    [So_sv_du_dieu_kien_hoc_nganh1] INT,
+    [So_sv_nganh2] INT,
+    [So_sv_hoc_lai_nganh2] INT,
+    [So_sv_du_dieu_kien_hoc_nganh2] INT,
+    [Tong_so] INT,
+    [Dung_ky] BIT DEFAULT 0
+)
+GO
+
 CREATE TABLE dbo.[PLAN_TinhChatDangKy] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Active] BIT DEFAULT 0,

@@ -291,4 +291,51 @@ Public Class StatisticsTests
             DeleteRegistrations(ids)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TaoLopTinChi_ThongKe_PlansTheSubjectsWeeks_AndAssignsAClassToThePlan()
+        Dim ids = NewRegistrations()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & NamHoc & "', 1, 2)")
+        Dim w1 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '" & Year & "-09-04', '" & Year & "-09-10')")
+        Dim w2 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 2, '" & Year & "-09-11', '" & Year & "-09-17')")
+        Connect.Execute("UPDATE dmChuyenNganh SET ID_nganh = " & NewId("INSERT INTO dmNganh (Ten_nganh) VALUES (N'Ngành thống kê')") & " WHERE ID_chuyen_nganh = " & ids(7))
+        Connect.Execute("INSERT INTO PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Khoa_hoc, So_sv_nganh1, So_sv_hoc_lai_nganh1, So_sv_du_dieu_kien_hoc_nganh1, So_sv_nganh2, So_sv_hoc_lai_nganh2, So_sv_du_dieu_kien_hoc_nganh2, Tong_so, Dung_ky) VALUES (" & ids(4) & ", " & ids(1) & ", 1, N'" & NamHoc & "', 45, 2, 0, 2, 0, 0, 0, 2, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_TaoLopTinChi_ThongKe(), t As New Timer With {.Interval = 50}
+                Dim started As Boolean = False
+                AddHandler t.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x IsNot frm).ToList()
+                                           f.Close()
+                                       Next
+                                       If started OrElse Not frm.Visible Then Return
+                                       started = True
+                                       frm.BeginInvoke(Sub()
+                                                           frm.cmbTu_tuan.SelectedValue = w1
+                                                           frm.cmbDen_tuan.SelectedValue = w2
+                                                           frm.txtSo_tiet_tuan.Text = "3"
+                                                           frm.txtSo_lop_tc.Text = "1"
+                                                           frm.cndCapNhat.PerformClick()
+                                                           CType(frm.grvDanhSachLop.DataSource, DataView)(0)("Chon") = True
+                                                           frm.btnAdd.PerformClick()
+                                                           frm.Close()
+                                                       End Sub)
+                                   End Sub
+                t.Start()
+                frm.ShowDialog(ids(1), 3, 30, 1, NamHoc)
+            End Using
+            Dim plan = Connect.SelectTable("SELECT p.ID_kh_tu_tuan, p.So_lop_tc, c.ID_lop FROM PLAN_THONGKE_SOLIEU_DUBAO_KEHOACH_MONTINCHI p LEFT JOIN PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH_DACHON c ON c.ID_kh_lop_tc = p.ID_kh_lop_tc WHERE p.ID_mon = " & ids(1))
+            Assert.Equal({w1, 1, ids(4)}, plan.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CInt(v)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH_DACHON WHERE ID_lop = " & ids(4))
+            Connect.Execute("DELETE FROM PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH WHERE ID_lop = " & ids(4))
+            Connect.Execute("DELETE FROM PLAN_THONGKE_SOLIEU_DUBAO_KEHOACH_MONTINCHI WHERE ID_mon = " & ids(1))
+            Connect.Execute("DELETE FROM dmNganh WHERE ID_nganh IN (SELECT ID_nganh FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & ids(7) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & idKh)
+            Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & NamHoc & "'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
 End Class
