@@ -100,7 +100,7 @@ Public Class ExamOrganisationTests
     End Sub
 
     <Fact>
-    Public Sub XepLichThiTheoDot_ListsTheRoundsExamRooms_AndADroppedRoomIsSaved()
+    Public Sub XepLichThiTheoDot_ListsTheRoundsExamRooms_SavesADroppedRoom_AndPrintsTheSchedule()
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT03', N'Môn xếp lịch')")
         Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'TCT-CS', N'Cơ sở thi')")
         Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, ID_co_so, Suc_chua) VALUES (N'TCT-101', " & idCs & ", 40)")
@@ -126,6 +126,9 @@ Public Class ExamOrganisationTests
                 Dim pt = host.PointToScreen(New Point(cell.X + 2, cell.Y + 2))
                 GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSachPhong,
                     {New DragEventArgs(New DataObject(room), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+                frm.btnInDanhSachLichThi.PerformClick()
+                Dim texts = PreviewTexts()
+                Assert.Contains("TCT-101", texts)
             End Using
             Assert.Equal(idPhong, CInt(Connect.ExecuteScalar("SELECT ID_phong FROM TCT_DotThi_Phong WHERE ID_dot_thi_phong = " & idPhongThi)))
         Finally
