@@ -50,14 +50,17 @@ Public Class ExamOrganisationTests
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT02', N'Môn thi có phòng')")
         Dim idThi = NewId("INSERT INTO MARK_TochucThi_TC (Hoc_ky, Nam_hoc, ID_mon, Lan_thi, Dot_thi, Ngay_thi, ID_dot_thi, Khoa_hoc) VALUES (1, N'" & NamHoc & "', " & idMon & ", 1, 1, '" & Year & "-12-20', 0, 45)")
         Dim idPhong = NewId("INSERT INTO MARK_ToChucThiPhong_TC (ID_thi_main, ID_phong, Ten_phong, Dot_thi, Ngay_thi, Tu_tiet, ID_dot_thi_phong) VALUES (" & idThi & ", 0, N'P 1', 1, '" & Year & "-12-20', 0, 0)")
-        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc) VALUES (N'TCT-LOP', 45)")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa có thi')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ có thi')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành có thi', 0)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, ID_khoa, ID_he, ID_chuyen_nganh) VALUES (N'TCT-LOP', 45, " & idKhoa & ", " & idHe & ", " & idCn & ")")
         For Each sv In {"3|Lê Văn Cường", "1|Nguyễn Văn An", "2|Trần Thị Bình"}
             Dim p = sv.Split("|"c)
             Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (N'TCT" & p(0) & "', N'TCT" & p(0) & "', N'" & p(1) & "', '2005-01-0" & p(0) & "')")
             Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (N'TCT" & p(0) & "', " & idLop & ")")
             Connect.Execute("INSERT INTO MARK_TochucThiChiTiet_TC (ID_thi, ID_sv, ID_phong_thi) VALUES (" & idThi & ", N'TCT" & p(0) & "', " & idPhong & ")")
         Next
-        Return {idMon, idThi, idPhong, idLop}
+        Return {idMon, idThi, idPhong, idLop, idKhoa, idHe, idCn}
     End Function
 
     Private Shared Sub DeleteExam(ids As Integer())
@@ -68,6 +71,9 @@ Public Class ExamOrganisationTests
         Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv LIKE N'TCT_'")
         Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & ids(3))
         Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & ids(0))
+        Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & ids(4))
+        Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & ids(5))
+        Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & ids(6))
     End Sub
 
     <Fact>
@@ -142,7 +148,7 @@ Public Class ExamOrganisationTests
     End Sub
 
     <Fact>
-    Public Sub ToChucThiDongTui_BagsTheTickedCandidates_WithCodesFromTheStartNumber()
+    Public Sub ToChucThiDongTui_BagsTheTickedCandidates_WithCodesFromTheStartNumber_AndPrintsTheCodeList()
         Dim ids = NewExam()
         Try
             Assert.True(Program.SignIn("admin"))
@@ -165,6 +171,8 @@ Public Class ExamOrganisationTests
                     frm.cmdDong_tui.PerformClick()
                     Assert.Contains(m.Seen, Function(s) s.Contains("thành công"))
                 End Using
+                frm.print_BangDoiChieuSBD_Phach.PerformClick()
+                Assert.Contains("A101", PreviewTexts())
             End Using
             Dim codes = Connect.SelectTable("SELECT So_phach, Tui_so FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " ORDER BY So_phach")
             Assert.Equal({"A100:5", "A101:5", "A102:5"}, codes.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
