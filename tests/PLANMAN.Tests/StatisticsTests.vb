@@ -338,4 +338,35 @@ Public Class StatisticsTests
             DeleteRegistrations(ids)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ThongKeHocLai_caiThien_MoLop_CountsTheStudentsToRetakeEachCurriculumSubject()
+        Dim ids = NewRegistrations()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        Connect.Execute("UPDATE PLAN_HocKyDangKy_TC SET Khoa_xep_TKB = 1, Tu_tuan = 1, Den_tuan = 15 WHERE Ky_dang_ky = " & ids(0))
+        Connect.Execute("UPDATE STU_Lop SET ID_dt = 9902 WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (9902, " & ids(1) & ", 1, 3)")
+        Dim idDiem = NewId("INSERT INTO MARK_Diem_TC (ID_sv, ID_mon, ID_dt) VALUES (N'TK1', " & ids(1) & ", 9902)")
+        Connect.Execute("INSERT INTO MARK_DiemThi_TC (ID_diem, TBCMH, Lan_thi) VALUES (" & idDiem & ", 3.5, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeHocLai_caiThien_MoLop(), answer As New Dialogs()
+                frm.Show()
+                frm.luDot.EditValue = ids(0)
+                frm.cmbID_he.SelectedValue = ids(6)
+                frm.cmbTu_khoa.SelectedValue = 45
+                frm.cmbDen_khoa.SelectedValue = 45
+                frm.cmdTongHop.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Thống kê thành công"))
+                Dim row = CType(frm.grcDanhSachHocPhan.DataSource, DataView).Cast(Of DataRowView)().Single()
+                Assert.Equal({"TK01", "1"}, {row("Ky_hieu"), row("Tong_so_sinhvien").ToString()})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM MARK_DiemThi_TC WHERE ID_diem = " & idDiem)
+            Connect.Execute("DELETE FROM MARK_Diem_TC WHERE ID_diem = " & idDiem)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9902")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
 End Class
