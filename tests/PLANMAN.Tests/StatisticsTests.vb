@@ -369,4 +369,29 @@ Public Class StatisticsTests
             DeleteRegistrations(ids)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ThongKeDuBaoDangKy_CountsTheTickedClassStudentsDueForEachSubjectOfTheTerm()
+        Dim ids = NewRegistrations()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        Connect.Execute("UPDATE STU_Lop SET ID_dt = 9903, Nien_khoa = N'" & NamHoc & "' WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (9903, " & ids(1) & ", 1, 3)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDuBaoDangKy(), answer As New Dialogs()
+                frm.Show()
+                frm.luDot.EditValue = ids(0)
+                frm.luID_he.EditValue = ids(6)
+                frm.luID_lop.Properties.View.SelectRow(0)
+                frm.luID_lop.EditValue = "TK-LOP"
+                frm.cmdThongKe.PerformClick()
+                Dim row = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({"TK01", "2", "0"}, {row("Ky_hieu"), row("Dung_tien_do").ToString(), row("Hoc_lai").ToString()})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9903")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
 End Class
