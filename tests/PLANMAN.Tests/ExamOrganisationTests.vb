@@ -50,14 +50,17 @@ Public Class ExamOrganisationTests
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT02', N'Môn thi có phòng')")
         Dim idThi = NewId("INSERT INTO MARK_TochucThi_TC (Hoc_ky, Nam_hoc, ID_mon, Lan_thi, Dot_thi, Ngay_thi, ID_dot_thi, Khoa_hoc) VALUES (1, N'" & NamHoc & "', " & idMon & ", 1, 1, '" & Year & "-12-20', 0, 45)")
         Dim idPhong = NewId("INSERT INTO MARK_ToChucThiPhong_TC (ID_thi_main, ID_phong, Ten_phong, Dot_thi, Ngay_thi, Tu_tiet, ID_dot_thi_phong) VALUES (" & idThi & ", 0, N'P 1', 1, '" & Year & "-12-20', 0, 0)")
-        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc) VALUES (N'TCT-LOP', 45)")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa có thi')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ có thi')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành có thi', 0)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, ID_khoa, ID_he, ID_chuyen_nganh) VALUES (N'TCT-LOP', 45, " & idKhoa & ", " & idHe & ", " & idCn & ")")
         For Each sv In {"3|Lê Văn Cường", "1|Nguyễn Văn An", "2|Trần Thị Bình"}
             Dim p = sv.Split("|"c)
             Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (N'TCT" & p(0) & "', N'TCT" & p(0) & "', N'" & p(1) & "', '2005-01-0" & p(0) & "')")
             Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (N'TCT" & p(0) & "', " & idLop & ")")
             Connect.Execute("INSERT INTO MARK_TochucThiChiTiet_TC (ID_thi, ID_sv, ID_phong_thi) VALUES (" & idThi & ", N'TCT" & p(0) & "', " & idPhong & ")")
         Next
-        Return {idMon, idThi, idPhong, idLop}
+        Return {idMon, idThi, idPhong, idLop, idKhoa, idHe, idCn}
     End Function
 
     Private Shared Sub DeleteExam(ids As Integer())
@@ -68,6 +71,9 @@ Public Class ExamOrganisationTests
         Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv LIKE N'TCT_'")
         Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & ids(3))
         Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & ids(0))
+        Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & ids(4))
+        Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & ids(5))
+        Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & ids(6))
     End Sub
 
     <Fact>
@@ -100,7 +106,7 @@ Public Class ExamOrganisationTests
     End Sub
 
     <Fact>
-    Public Sub XepLichThiTheoDot_ListsTheRoundsExamRooms_AndADroppedRoomIsSaved()
+    Public Sub XepLichThiTheoDot_ListsTheRoundsExamRooms_SavesADroppedRoom_AndPrintsTheSchedule()
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT03', N'Môn xếp lịch')")
         Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'TCT-CS', N'Cơ sở thi')")
         Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, ID_co_so, Suc_chua) VALUES (N'TCT-101', " & idCs & ", 40)")
@@ -126,6 +132,9 @@ Public Class ExamOrganisationTests
                 Dim pt = host.PointToScreen(New Point(cell.X + 2, cell.Y + 2))
                 GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSachPhong,
                     {New DragEventArgs(New DataObject(room), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+                frm.btnInDanhSachLichThi.PerformClick()
+                Dim texts = PreviewTexts()
+                Assert.Contains("TCT-101", texts)
             End Using
             Assert.Equal(idPhong, CInt(Connect.ExecuteScalar("SELECT ID_phong FROM TCT_DotThi_Phong WHERE ID_dot_thi_phong = " & idPhongThi)))
         Finally
@@ -139,7 +148,7 @@ Public Class ExamOrganisationTests
     End Sub
 
     <Fact>
-    Public Sub ToChucThiDongTui_BagsTheTickedCandidates_WithCodesFromTheStartNumber()
+    Public Sub ToChucThiDongTui_BagsTheTickedCandidates_WithCodesFromTheStartNumber_AndPrintsTheCodeList()
         Dim ids = NewExam()
         Try
             Assert.True(Program.SignIn("admin"))
@@ -162,11 +171,55 @@ Public Class ExamOrganisationTests
                     frm.cmdDong_tui.PerformClick()
                     Assert.Contains(m.Seen, Function(s) s.Contains("thành công"))
                 End Using
+                frm.print_BangDoiChieuSBD_Phach.PerformClick()
+                Assert.Contains("A101", PreviewTexts())
             End Using
             Dim codes = Connect.SelectTable("SELECT So_phach, Tui_so FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " ORDER BY So_phach")
             Assert.Equal({"A100:5", "A101:5", "A102:5"}, codes.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
         Finally
             DeleteExam(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ToChucThiChonPhong_OrganisesAClassExamInTheTickedRoom()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT04', N'Môn thi niên chế')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ thi thử')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa thi thử')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành thi thử', 0)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'TCT-NC', " & idHe & ", " & idKhoa & ", " & idCn & ", 9901, 45, N'" & NamHoc & "', 0)")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu) VALUES (9901, " & idMon & ", 1)")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TCT-201', 40)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiChonPhong(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = Year
+                Dim he = frm.TrvLop_ChuanHoa1.trvLop.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = idHe)
+                frm.TrvLop_ChuanHoa1.trvLop.SelectedNode = he.Nodes(0).Nodes(0).Nodes(0)
+                frm.cmbID_mon.SelectedValue = idMon
+                frm.cmbDot_thi.SelectedItem = "2"
+                frm.cmbLan_thi.SelectedItem = "1"
+                frm.cmbCap_tiet.SelectedItem = "3"
+                frm.dtpNgay_thi.Value = New Date(Year, 6, 10)
+                frm.dtpNgay_thi.Checked = True
+                CType(frm.grcPhong_thi.DataSource, DataView).Cast(Of DataRowView)().First(Function(r) CInt(r("ID_phong")) = idPhong)("Chon") = True
+                frm.btnSave.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("tổ chức thi thành công"))
+            End Using
+            Dim exam = Connect.SelectTable("SELECT t.ID_mon, t.Dot_thi, t.Cap_tiet, c.ID_phong FROM MARK_ToChucThi_NienChe t JOIN Mark_ToChucThiChiTiet_NienChe c ON c.ID_thi = t.ID_thi WHERE t.ID_lop = " & idLop)
+            Assert.Equal({idMon, 2, 3, idPhong}, exam.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CInt(v)))
+        Finally
+            Connect.Execute("DELETE FROM Mark_ToChucThiChiTiet_NienChe WHERE ID_thi IN (SELECT ID_thi FROM MARK_ToChucThi_NienChe WHERE ID_lop = " & idLop & ")")
+            Connect.Execute("DELETE FROM MARK_ToChucThi_NienChe WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9901")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
         End Try
     End Sub
 

@@ -173,8 +173,10 @@ Public Class StatisticsTests
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_ThongKeCoVanDuyetDangKy(), answer As New Dialogs()
                 frm.Show()
-                frm.cmbHocKy.SelectedValue = 1
                 frm.cmbNamHoc.SelectedValue = Year
+                ' the rounds are read when the term is picked (the screen opens on the last term used)
+                frm.cmbHocKy.SelectedValue = 2
+                frm.cmbHocKy.SelectedValue = 1
                 frm.cmbDot.SelectedValue = ids(0)
                 frm.btnTongHop.PerformClick()
                 Dim row = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
@@ -184,6 +186,211 @@ Public Class StatisticsTests
             Connect.Execute("DELETE FROM SYS_NguoiDungCoVanHocTap WHERE UserName = N'TK-CV'")
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE Ma_cb = N'TK-CV'")
             Connect.Execute("DELETE FROM MARK_MonHoc WHERE ID_mon = " & idMarkMon)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThongKeDangKy_TheoLopHanhChinh_ListsTheTickedClassesStudentsWithTheirRegistrations()
+        Dim ids = NewRegistrations()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKy_TheoLopHanhChinh()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                frm.luDot.EditValue = ids(0)
+                Dim heNode = frm.trvLop.trvLop.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = ids(6))
+                heNode.Nodes(0).Nodes(0).Nodes(0).Checked = True
+                frm.cmdThongKe.PerformClick()
+                Dim rows = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().OrderBy(Function(r) r("Ma_sv")).ToList()
+                Assert.Equal({"TK1:Môn thống kê", "TK2:Môn thống kê"}, rows.Select(Function(r) r("Ma_sv") & ":" & r("Ten_mon").ToString()))
+                Assert.True(CBool(rows(1)("Huy_dang_ky")))
+            End Using
+        Finally
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TongHopHocLaiCaiThien_CountsTheRetakeAndImprovementRequestsOfThePeriod()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & NamHoc & "', 2, '" & Year & "-08-01', '" & Year & "-08-20')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TK02', N'Môn học lại')")
+        Connect.Execute("INSERT INTO STU_HocLaiCaiThien (ID_sv, ID_mon, Ky_dang_ky, IsHocLai) VALUES (N'TK1', " & idMon & ", " & ky & ", 1), (N'TK2', " & idMon & ", " & ky & ", 1), (N'TK3', " & idMon & ", " & ky & ", 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_TongHopHocLaiCaiThien()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = ky
+                frm.btnTongHop.PerformClick()
+                Dim row = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({2, 1, 3}, {CInt(row("Hoc_lai")), CInt(row("Hoc_cai_thien")), CInt(row("Tong_dang_ky"))})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_HocLaiCaiThien WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThongKeDangKy_CoVanHocTap_CountsEachAdvisorsStudentsByApproval_AndListsTheApproved()
+        Dim ids = NewRegistrations()
+        Connect.Execute("UPDATE STU_DanhSachLopTinChi SET Duyet = 1 WHERE ID_sv = N'TK1'")
+        Connect.Execute("INSERT INTO SYS_NguoiDung (UserID, UserName, FullName) VALUES (N'00000000-0000-0000-0000-0000000000f2', N'TK-CV', N'Cố vấn thử')")
+        Connect.Execute("INSERT INTO SYS_NguoiDungCoVanHocTap (Ma_sv, UserName) VALUES (N'TK1', N'TK-CV'), (N'TK2', N'TK-CV')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKy_CoVanHocTap(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                frm.mnuCovanPheduyet.PerformClick()
+                Dim row = CType(frm.fg.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({"Cố vấn thử", "TK-LOP", "2", "1", "0"}, {row("FullName"), row("Ten_lop_hc"), row("So_sv_covan").ToString(), row("So_sv_duyet").ToString(), row("So_sv_chua_duyet").ToString()})
+                Dim tree = frm.trvLop.trvLop
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = ids(6))
+                frm.mnuSinhvienDaPheduyet.PerformClick()
+                Dim approved = CType(frm.fg.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({"TK1", "TK-HP1"}, {approved("Ma_sv"), approved("Lop_tin_chi")})
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM SYS_NguoiDungCoVanHocTap WHERE UserName = N'TK-CV'")
+            Connect.Execute("DELETE FROM SYS_NguoiDung WHERE UserName = N'TK-CV'")
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThongKeDangKy_TinChiDuBao_CountsTheRegisteredStudentsPerSubject_AndPrintsThem()
+        Dim ids = NewRegistrations()
+        Dim idTieuDe = NewId("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_ten_bo, Tieu_de_Ten_truong) VALUES (N'Bộ thử', N'Trường thử')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKy_TinChiDuBao()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                Dim tree = frm.trvLop.trvLop
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = ids(6))
+                frm.cmdTongHop.PerformClick()
+                Dim row = CType(frm.grdLopTinChi.DataSource, DataView).Cast(Of DataRowView)().Single()
+                Assert.Equal({"TK01", "1"}, {row("Ky_hieu"), row("So_sv_dang_ky").ToString()})
+                Using reader As New PreviewReader()
+                    frm.cmdPrint.PerformClick()
+                    Assert.Contains("Môn thống kê", reader.Texts)
+                End Using
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & idTieuDe)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TaoLopTinChi_ThongKe_PlansTheSubjectsWeeks_AndAssignsAClassToThePlan()
+        Dim ids = NewRegistrations()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & NamHoc & "', 1, 2)")
+        Dim w1 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '" & Year & "-09-04', '" & Year & "-09-10')")
+        Dim w2 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 2, '" & Year & "-09-11', '" & Year & "-09-17')")
+        Connect.Execute("UPDATE dmChuyenNganh SET ID_nganh = " & NewId("INSERT INTO dmNganh (Ten_nganh) VALUES (N'Ngành thống kê')") & " WHERE ID_chuyen_nganh = " & ids(7))
+        Connect.Execute("INSERT INTO PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Khoa_hoc, So_sv_nganh1, So_sv_hoc_lai_nganh1, So_sv_du_dieu_kien_hoc_nganh1, So_sv_nganh2, So_sv_hoc_lai_nganh2, So_sv_du_dieu_kien_hoc_nganh2, Tong_so, Dung_ky) VALUES (" & ids(4) & ", " & ids(1) & ", 1, N'" & NamHoc & "', 45, 2, 0, 2, 0, 0, 0, 2, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_TaoLopTinChi_ThongKe(), t As New Timer With {.Interval = 50}
+                Dim started As Boolean = False
+                AddHandler t.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x IsNot frm).ToList()
+                                           f.Close()
+                                       Next
+                                       If started OrElse Not frm.Visible Then Return
+                                       started = True
+                                       frm.BeginInvoke(Sub()
+                                                           frm.cmbTu_tuan.SelectedValue = w1
+                                                           frm.cmbDen_tuan.SelectedValue = w2
+                                                           frm.txtSo_tiet_tuan.Text = "3"
+                                                           frm.txtSo_lop_tc.Text = "1"
+                                                           frm.cndCapNhat.PerformClick()
+                                                           CType(frm.grvDanhSachLop.DataSource, DataView)(0)("Chon") = True
+                                                           frm.btnAdd.PerformClick()
+                                                           frm.Close()
+                                                       End Sub)
+                                   End Sub
+                t.Start()
+                frm.ShowDialog(ids(1), 3, 30, 1, NamHoc)
+            End Using
+            Dim plan = Connect.SelectTable("SELECT p.ID_kh_tu_tuan, p.So_lop_tc, c.ID_lop FROM PLAN_THONGKE_SOLIEU_DUBAO_KEHOACH_MONTINCHI p LEFT JOIN PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH_DACHON c ON c.ID_kh_lop_tc = p.ID_kh_lop_tc WHERE p.ID_mon = " & ids(1))
+            Assert.Equal({w1, 1, ids(4)}, plan.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CInt(v)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH_DACHON WHERE ID_lop = " & ids(4))
+            Connect.Execute("DELETE FROM PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH WHERE ID_lop = " & ids(4))
+            Connect.Execute("DELETE FROM PLAN_THONGKE_SOLIEU_DUBAO_KEHOACH_MONTINCHI WHERE ID_mon = " & ids(1))
+            Connect.Execute("DELETE FROM dmNganh WHERE ID_nganh IN (SELECT ID_nganh FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & ids(7) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & idKh)
+            Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & NamHoc & "'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThongKeHocLai_caiThien_MoLop_CountsTheStudentsToRetakeEachCurriculumSubject()
+        Dim ids = NewRegistrations()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        Connect.Execute("UPDATE PLAN_HocKyDangKy_TC SET Khoa_xep_TKB = 1, Tu_tuan = 1, Den_tuan = 15 WHERE Ky_dang_ky = " & ids(0))
+        Connect.Execute("UPDATE STU_Lop SET ID_dt = 9902 WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (9902, " & ids(1) & ", 1, 3)")
+        Dim idDiem = NewId("INSERT INTO MARK_Diem_TC (ID_sv, ID_mon, ID_dt) VALUES (N'TK1', " & ids(1) & ", 9902)")
+        Connect.Execute("INSERT INTO MARK_DiemThi_TC (ID_diem, TBCMH, Lan_thi) VALUES (" & idDiem & ", 3.5, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeHocLai_caiThien_MoLop(), answer As New Dialogs()
+                frm.Show()
+                frm.luDot.EditValue = ids(0)
+                frm.cmbID_he.SelectedValue = ids(6)
+                frm.cmbTu_khoa.SelectedValue = 45
+                frm.cmbDen_khoa.SelectedValue = 45
+                frm.cmdTongHop.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Thống kê thành công"))
+                Dim row = CType(frm.grcDanhSachHocPhan.DataSource, DataView).Cast(Of DataRowView)().Single()
+                Assert.Equal({"TK01", "1"}, {row("Ky_hieu"), row("Tong_so_sinhvien").ToString()})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM MARK_DiemThi_TC WHERE ID_diem = " & idDiem)
+            Connect.Execute("DELETE FROM MARK_Diem_TC WHERE ID_diem = " & idDiem)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9902")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThongKeDuBaoDangKy_CountsTheTickedClassStudentsDueForEachSubjectOfTheTerm()
+        Dim ids = NewRegistrations()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        Connect.Execute("UPDATE STU_Lop SET ID_dt = 9903, Nien_khoa = N'" & NamHoc & "' WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (9903, " & ids(1) & ", 1, 3)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDuBaoDangKy(), answer As New Dialogs()
+                frm.Show()
+                frm.luDot.EditValue = ids(0)
+                frm.luID_he.EditValue = ids(6)
+                frm.luID_lop.Properties.View.SelectRow(0)
+                frm.luID_lop.EditValue = "TK-LOP"
+                frm.cmdThongKe.PerformClick()
+                Dim row = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({"TK01", "2", "0"}, {row("Ky_hieu"), row("Dung_tien_do").ToString(), row("Hoc_lai").ToString()})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9903")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
             DeleteRegistrations(ids)
         End Try
     End Sub
