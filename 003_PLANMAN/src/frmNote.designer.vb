@@ -39,6 +39,7 @@ Partial Class frmNote
         'ImageList
         '
         Me.ImageList.ImageSize = New System.Drawing.Size(16, 16)
+        Me.ImageList.ImageStream = CType(resources.GetObject("ImageList.ImageStream"), System.Windows.Forms.ImageListStreamer)
         Me.ImageList.TransparentColor = System.Drawing.Color.Transparent
         '
         'btnThoat
