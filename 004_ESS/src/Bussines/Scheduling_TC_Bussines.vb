@@ -304,7 +304,7 @@ Namespace ESS.Bussines
             ' Their handlers test the tick as Chon = 1.
             If dt.Columns.Contains("Chon") Then dt.Columns.Remove("Chon")
             For Each c In {"Chon", "CaID", "Tu_tiet", "Den_tiet"}
-                dt.Columns.Add(c, GetType(Integer))
+                If Not dt.Columns.Contains(c) Then dt.Columns.Add(c, GetType(Integer))
             Next
             For Each r As DataRow In dt.Rows
                 Dim placed As Boolean = N(r("Thu"), -1) >= 0 AndAlso N(r("Tiet"), -1) >= 0
