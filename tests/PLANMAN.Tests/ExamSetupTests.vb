@@ -163,7 +163,7 @@ Public Class ExamSetupTests
     End Sub
 
     <Fact>
-    Public Sub ChiaSoLuongPhong_CountsASubjectsCandidates_AndDividesThemIntoRoomsOfTheTypedCapacity()
+    Public Sub ChiaSoLuongPhong_DividesASubjectsCandidatesIntoRoomsOfTheTypedCapacity_AndPlacesThem()
         Dim year As Integer = Date.Today.Year + 4
         Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
         Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop) VALUES (N'CP-LOP')")
@@ -172,12 +172,13 @@ Public Class ExamSetupTests
                         "INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, ID_lop_tc, ID_nguon_du_lieu) VALUES (" & dot & ", 990041, 0, 0, " & loptc & ", 0)")
         For i As Integer = 1 To 3
             Dim sv = "00000000-0000-0000-0000-0000000000f" & i
-            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv) VALUES (N'" & sv & "', N'CP-SV" & i & "')" & vbCrLf &
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & sv & "', N'CP-SV" & i & "', N'Sinh viên " & i & "')" & vbCrLf &
                             "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & lop & ", 0)" & vbCrLf &
                             "INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky) VALUES (N'" & sv & "', " & loptc & ", 1, 0)")
         Next
         Try
             Assert.True(Program.SignIn("admin"))
+            Dim notices As Integer
             Using frm As New lorlaVia_ChiaSoLuongPhong(), answers As New Timer With {.Interval = 50}
                 ' the confirmation is answered Yes, the capacity asked for is typed as 2
                 AddHandler answers.Tick, Sub()
@@ -186,6 +187,7 @@ Public Class ExamSetupTests
                                                  If box IsNot Nothing Then box.Text = "2"
                                                  Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) {"Yes", "OK"}.Contains(x.Text.Replace("&", "")))
                                                  If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                                 If f.Text = "Thông báo" Then notices += 1
                                              Next
                                          End Sub
                 answers.Start()
@@ -203,9 +205,18 @@ Public Class ExamSetupTests
                 Dim rooms = Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & " ORDER BY Ten_phong")
                 Assert.Equal({"P 1:2", "P 2:1"}, rooms.Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("Si_so")).ToArray())
                 Assert.Equal(2, frm.grvDanhSachPhong.RowCount)
+                ' the automatic division (by name, numbers two digits long) fills the rooms in turn; it ends with its third notice
+                frm.btnChiaTuDong.PerformClick()
+                Dim placed = Function() Connect.SelectTable("SELECT p.Ten_phong, t.SBD FROM TCT_DotThi_ThiSinh t JOIN TCT_DotThi_Phong p ON p.ID_dot_thi_phong = t.ID_dot_thi_phong WHERE p.ID_dot_thi = " & dot & " ORDER BY t.SBD")
+                Dim until = Date.Now.AddSeconds(20)
+                While notices < 3 AndAlso Date.Now < until
+                    Application.DoEvents()
+                End While
+                Assert.Equal({"P 1:01", "P 1:02", "P 2:03"}, placed().Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("SBD")).ToArray())
             End Using
         Finally
-            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
+            Connect.Execute("DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (SELECT ID_dot_thi_phong FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
+                            "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
                             "DELETE FROM STU_DanhSach WHERE ID_lop = " & lop & vbCrLf &
                             "DELETE FROM STU_HoSoSinhVien WHERE Ma_sv LIKE N'CP-SV%'" & vbCrLf &
                             "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf &
