@@ -163,7 +163,7 @@ Public Class ExamSetupTests
     End Sub
 
     <Fact>
-    Public Sub ChiaSoLuongPhong_DividesASubjectsCandidatesIntoRoomsOfTheTypedCapacity_AndPlacesThem()
+    Public Sub ChiaSoLuongPhong_DividesASubjectsCandidatesIntoRoomsOfTheTypedCapacity_PlacesThem_AndGeneratesTheExam()
         Dim year As Integer = Date.Today.Year + 4
         Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
         Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop) VALUES (N'CP-LOP')")
@@ -213,9 +213,17 @@ Public Class ExamSetupTests
                     Application.DoEvents()
                 End While
                 Assert.Equal({"P 1:01", "P 1:02", "P 2:03"}, placed().Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("SBD")).ToArray())
+                ' locked, then generated into the exam organisation: each room with its candidates and their numbers
+                frm.btnKhoa.PerformClick()
+                frm.btnGenToChuThi.PerformClick()
+                Dim made = Connect.SelectTable("SELECT p.Ten_phong, c.So_bao_danh FROM MARK_TochucThiChiTiet_TC c JOIN MARK_ToChucThiPhong_TC p ON p.ID_phong_thi = c.ID_phong_thi JOIN MARK_TochucThi_TC t ON t.ID_thi = p.ID_thi_main WHERE t.ID_dot_thi = " & dot & " ORDER BY c.So_bao_danh")
+                Assert.Equal({"P 1:01", "P 1:02", "P 2:03"}, made.Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("So_bao_danh")).ToArray())
             End Using
         Finally
-            Connect.Execute("DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (SELECT ID_dot_thi_phong FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
+            Connect.Execute("DELETE FROM MARK_TochucThiChiTiet_TC WHERE ID_thi IN (SELECT ID_thi FROM MARK_TochucThi_TC WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
+                            "DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main IN (SELECT ID_thi FROM MARK_TochucThi_TC WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
+                            "DELETE FROM MARK_TochucThi_TC WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (SELECT ID_dot_thi_phong FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
                             "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
                             "DELETE FROM STU_DanhSach WHERE ID_lop = " & lop & vbCrLf &
                             "DELETE FROM STU_HoSoSinhVien WHERE Ma_sv LIKE N'CP-SV%'" & vbCrLf &
