@@ -164,6 +164,40 @@ Public Class TimetableGridTests
         End Try
     End Sub
     <Fact>
+    Public Sub ThoiKhoaBieuMain_LocksAndUnlocksTheWeekForTheUser()
+        Dim ids = MakePlan()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New Modals(Function(f)
+                                               Dim o = TryCast(f, frmTKB_open)
+                                               If o Is Nothing Then Return False
+                                               o.lstNamhoc.SelectedValue = "2091-2092" : o.radKy1.Checked = True : o.cmdOpen.PerformClick()
+                                               Return True
+                                           End Function)
+                    frm.cmdOpen.PerformClick()
+                    frm.cmbTuan.SelectedValue = ids(2)
+                    frm.cmdLock.PerformClick()
+                    frm.cmbTuan.SelectedValue = ids(1)
+                    Assert.True(frm.cmdLock.Enabled)
+                    frm.cmbTuan.SelectedValue = ids(2)
+                    Assert.False(frm.cmdLock.Enabled)
+                    frm.cmdUnlock.PerformClick()
+                    frm.cmbTuan.SelectedValue = ids(1)
+                    frm.cmbTuan.SelectedValue = ids(2)
+                    Assert.True(frm.cmdLock.Enabled)
+                    Assert.Equal({"Khóa thành công !", "Mở Khóa thành công !"}, answer.Seen.Where(Function(x) x.Contains("thành công")).Select(Function(x) x.Substring(x.IndexOf(": ") + 2)))
+                End Using
+            End Using
+            Assert.Equal(1, Connect.SelectTable("SELECT Lock FROM PLAN_KeHoachTuan_Lock WHERE ID_kh_tuan = " & ids(2)).Rows.Count)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan_Lock WHERE ID_kh_tuan = " & ids(2))
+            DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ThoiKhoaBieuTheoDot_ShowsThePeriodsCreditClassesWithTheirTimesAndStudyWeeks()
         Dim ids = MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
