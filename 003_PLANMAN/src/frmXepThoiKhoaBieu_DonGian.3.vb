@@ -158,6 +158,7 @@ Partial Public Class frmXepThoiKhoaBieu_DonGian
                 Dim mrSplits As String() = e.Value.ToString.Split(New Char() {";"c})
                 For i = 0 To mrSplits.Length - 1
                     If mrSplits(i).ToString.Trim <> "" Then
+                        dtAdd = New Su_kienModel
                         Dim mrSpliTotal As String() = mrSplits(i).ToString.Split(New Char() {","c})
                         Dim mrThu__Tiet As String() = mrSpliTotal(0).ToString.Split(New Char() {"-"c})
                         dtAdd.Thu = mrow

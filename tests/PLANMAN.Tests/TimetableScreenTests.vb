@@ -183,4 +183,30 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    <Fact>
+    Public Sub XepThoiKhoaBieuDonGian_TypedDayCellsReplaceTheClassSessionsOfThatDay()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Dim school = mdlCommon.gMa_truong
+        mdlCommon.gMa_truong = "ZALTERIA"
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXepThoiKhoaBieu_DonGian(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.luDot.EditValue = tc(0)
+                frm.luID_he.EditValue = ids(3)
+                Dim v = frm.bgrvDanhSach
+                Assert.False(v.OptionsBehavior.ReadOnly)
+                v.SetRowCellValue(0, "Thu_3", "4-6,P-TKB;8-9")
+                v.SetRowCellValue(0, "Thu_1", "")
+                Assert.Empty(answer.Seen)
+            End Using
+            Dim rows = Connect.SelectTable("SELECT Thu, Tiet, So_tiet, ID_phong, Tu_tuan, Den_tuan FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY Thu, Tiet").Rows.Cast(Of DataRow)()
+            Assert.Equal({"3:3:3:" & tc(4) & ":1:2", "3:7:2::1:2"}, rows.Select(Function(r) String.Join(":", r.ItemArray.Select(Function(x) Convert.ToString(x)))))
+        Finally
+            mdlCommon.gMa_truong = school
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
