@@ -117,6 +117,38 @@ Public Class TimetableGridTests
     End Class
 
     <Fact>
+    Public Sub LichNgoaiKhoaTruong_ShowsAndAddsTheWholeSchoolsEvents()
+        Dim ids = MakePlan()
+        Connect.Execute("INSERT INTO PLAN_SuKienKhacTinChi_TC (ID_kh, Tuan_thu, Ngay, Tu_tiet, Den_tiet, Noi_dung) VALUES (" & ids(0) & ", 1, '2091-09-04', 0, 0, N'Khai giảng')")
+        Connect.Execute("INSERT INTO PLAN_SuKienKhacLopTinChi_TC (ID_lop, ID_kh, Tuan_thu, Ngay, Tu_tiet, Den_tiet, Noi_dung) VALUES (" & ids(4) & ", " & ids(0) & ", 1, '2091-09-05', 0, 0, N'Của lớp')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmLichNgoaiKhoaTruong()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbNam_hoc.SelectedValue = ids(0)
+                Dim fg = frm.fg, w1 = fg.Cols.IndexOf("T." & ids(1))
+                Assert.Equal(CObj("Khai giảng"), fg(RowOf(fg, 3, 1), w1))
+                Assert.Equal(DBNull.Value, fg(RowOf(fg, 4, 1), w1))
+                fg.Select(RowOf(fg, 5, 2), w1)
+                Using answer As New Modals(Function(f)
+                                               If Not TypeOf f Is frmNote Then Return False
+                                               CType(f, frmNote).Note = "Họp" : CType(f, frmNote).btnDongY.PerformClick()
+                                               Return True
+                                           End Function)
+                    frm.cmdKeHoach.PerformClick()
+                End Using
+                Assert.Equal(CObj("Họp"), fg(RowOf(fg, 5, 4), w1))
+            End Using
+            Assert.Equal(1, Connect.SelectTable("SELECT ID FROM PLAN_SuKienKhacTinChi_TC WHERE ID_kh = " & ids(0) & " AND Noi_dung = N'Họp' AND Ngay = '2091-09-06' AND Tu_tiet = 1 AND Den_tiet = 3").Rows.Count)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SuKienKhacTinChi_TC WHERE ID_kh = " & ids(0))
+            Connect.Execute("DELETE FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_kh = " & ids(0))
+            DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ThoiKhoaBieuMain_ShowsTheWeeksSessionsOfTheDepartmentsSubjectsByClass()
         Dim ids = MakePlan()
         Dim bm = CInt(Connect.ExecuteScalar("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn TKB') SELECT @@IDENTITY"))
