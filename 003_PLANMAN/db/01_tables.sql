@@ -2254,6 +2254,28 @@ CREATE TABLE dbo.[SYS_VaiTroQuyen] (
 )
 GO
 
+CREATE TABLE dbo.[TCT_ChonDoiTuongThi_MonChuaChon_FieldName] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Caption] NVARCHAR(500),
+    [FieldName] NVARCHAR(200),
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
+    [TT] INT,
+    [UserID] NVARCHAR(50)
+)
+GO
+
+CREATE TABLE dbo.[TCT_ChonDoiTuongThi_MonDaChon_FieldName] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Caption] NVARCHAR(500),
+    [FieldName] NVARCHAR(200),
+    [isActive] BIT DEFAULT 0,
+    [isEdit] BIT DEFAULT 0,
+    [TT] INT,
+    [UserID] NVARCHAR(50)
+)
+GO
+
 CREATE TABLE dbo.[TCT_DotThi] (
     [ID_dot_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Den_ngay] DATETIME,
