@@ -1900,7 +1900,34 @@ CREATE TABLE dbo.[PLAN_ThongKeSoLieuDuBao_Duỵet] (
     [Ky_dang_ky] INT,
     [So_lop_dukien_mo] INT,
     [Tong_so_hoc_ct] INT,
-    [Tong_so_hoc_lai] INT
+    [Tong_so_hoc_lai] INT,
+    [So_tin_chi] FLOAT,
+    [Khoa_hoc] INT,
+    [so_sv_ctdt] INT,
+    [so_sv_chua_dk] INT,
+    [so_sv_hoc_lai] INT,
+    [so_sv_cai_thien] INT,
+    [so_sv_ctdt2] INT,
+    [so_sv_chua_dk2] INT,
+    [so_sv_hoc_lai2] INT,
+    [so_sv_cai_thien2] INT,
+    [Tong_so_du_dk] INT,
+    [So_lop_sinh_hoat] INT,
+    [Ten_lop_sinh_hoat] NVARCHAR(MAX),
+    [So_giang_vien] INT,
+    [So_giang_vien_dang_ky] INT,
+    [Ly_thuyet] FLOAT,
+    [Thuc_hanh] FLOAT,
+    [Lock] BIT DEFAULT 0
+)
+GO
+
+CREATE TABLE dbo.[PLAN_QUYDINH_HOCSOM] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [ID_he] INT,
+    [Hoc_ky] INT,
+    [Nam_hoc] NVARCHAR(200),
+    [Dot_dang_ky] INT
 )
 GO
 
@@ -2124,7 +2151,8 @@ CREATE TABLE dbo.[STU_Lop] (
     [So_sv] INT,
     [Ten_lop] NVARCHAR(500),
     [Lop_chuyen_nganh] BIT DEFAULT 0,
-    [Tinh_chat] INT
+    [Tinh_chat] INT,
+    [Lop_hanh_chinh] BIT DEFAULT 0
 )
 GO
 
