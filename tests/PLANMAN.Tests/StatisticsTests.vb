@@ -396,34 +396,48 @@ Public Class StatisticsTests
     End Sub
 
     <Fact>
-    Public Sub ThongKe_SoLieu_DuBao_DanhSach_ShowsTheSavedForecastPerSubject_AndLocksIt()
+    Public Sub ThongKe_SoLieu_DuBao_SavesTheForecastPerCohort_AndTheListShowsAndLocksIt()
         Dim ids = NewRegistrations()
         Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn thống kê', " & ids(5) & ")")
         Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & idBm & " WHERE ID_mon = " & ids(1))
-        Connect.Execute("UPDATE STU_Lop SET Lop_chuyen_nganh = 1 WHERE ID_lop = " & ids(4))
-        Connect.Execute("INSERT INTO PLAN_ThongKeSoLieuDuBao_Duỵet (Ky_dang_ky, ID_mon, So_tin_chi, Khoa_hoc, so_sv_ctdt, so_sv_chua_dk, so_sv_hoc_lai, so_sv_chua_dk2, So_lop_dukien_mo, So_lop_sinh_hoat, Ten_lop_sinh_hoat, So_giang_vien, Ly_thuyet, Thuc_hanh) VALUES (" & ids(0) & ", " & ids(1) & ", 3, 45, 20, 10, 3, 2, 1, 1, N'TK-LOP', 2, 30, 15)")
+        Connect.Execute("UPDATE STU_Lop SET ID_dt = 9904, Nien_khoa = N'" & NamHoc & "', Lop_chuyen_nganh = 1 WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh, Ly_thuyet, Thuc_hanh) VALUES (9904, " & ids(1) & ", 1, 3, 30, 15)")
+        Connect.Execute("INSERT INTO SYS_ThamSoHeThong (ID_tham_so, ID_ph, Gia_tri) VALUES (N'So_Sv_Min_Lop_TC_Mo', 7, N'1')")
+        Dim pick = Sub(he As ComboBox, nam As ComboBox, ky As ComboBox, dot As ComboBox, tu As ComboBox, den As ComboBox)
+                       ' the only level is chosen as the screen opens: the cohorts are read when it is chosen again
+                       he.SelectedIndex = -1
+                       he.SelectedValue = ids(6)
+                       nam.SelectedValue = Year
+                       ky.SelectedValue = 2
+                       ky.SelectedValue = 1
+                       dot.SelectedValue = ids(0)
+                       tu.SelectedValue = 45
+                       den.SelectedValue = 45
+                   End Sub
         Try
             Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKe_SoLieu_DuBao(), answer As New Dialogs()
+                frm.Show()
+                pick(frm.cmbID_he, frm.cmbNam_hoc, frm.cmbHoc_ky, frm.cmbDot_dang_ky, frm.cmbTu_khoa, frm.cmbDen_khoa)
+                frm.cmdThongKe.PerformClick()
+                frm.cmdChotSoLieu.PerformClick()
+                ' both students are due and unregistered; classes to open = the one administrative class (the screen's default)
+                Dim row = Connect.SelectTable("SELECT Khoa_hoc, So_tin_chi, so_sv_ctdt, so_sv_chua_dk, So_lop_dukien_mo FROM PLAN_ThongKeSoLieuDuBao_Duỵet WHERE Ky_dang_ky = " & ids(0)).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({"45", "3", "2", "2", "1"}, row.ItemArray.Select(Function(v) v.ToString()).ToArray())
+            End Using
             Using frm As New lorlaVia_ThongKe_SoLieu_DuBao_DanhSach(), answer As New Dialogs()
                 frm.Show()
-                ' the only level is chosen as the screen opens: the cohorts are read when it is chosen again
-                frm.cmbID_he.SelectedIndex = -1
-                frm.cmbID_he.SelectedValue = ids(6)
-                frm.cmbNam_hoc.SelectedValue = Year
-                frm.cmbHoc_ky.SelectedValue = 2
-                frm.cmbHoc_ky.SelectedValue = 1
-                frm.cmbDot_dang_ky.SelectedValue = ids(0)
-                frm.cmbTu_khoa.SelectedValue = 45
-                frm.cmbDen_khoa.SelectedValue = 45
+                pick(frm.cmbID_he, frm.cmbNam_hoc, frm.cmbHoc_ky, frm.cmbDot_dang_ky, frm.cmbTu_khoa, frm.cmbDen_khoa)
                 frm.cmdVIEW.PerformClick()
                 Dim row = CType(frm.fg.DataSource, DataView).Cast(Of DataRowView)().Single()
-                ' not registered + retaking, of both majors
-                Assert.Equal({"TK01", "15", "20"}, {row("Ky_hieu"), row("Tong_so").ToString(), row("45_so_sv_ctdt").ToString()})
+                Assert.Equal({"TK01", "2", "2"}, {row("Ky_hieu"), row("Tong_so").ToString(), row("45_so_sv_ctdt").ToString()})
                 frm.cmdChotSoLieu.PerformClick()
                 Assert.True(CBool(Connect.ExecuteScalar("SELECT Lock FROM PLAN_ThongKeSoLieuDuBao_Duỵet WHERE Ky_dang_ky = " & ids(0))))
             End Using
         Finally
             Connect.Execute("DELETE FROM PLAN_ThongKeSoLieuDuBao_Duỵet WHERE Ky_dang_ky = " & ids(0))
+            Connect.Execute("DELETE FROM SYS_ThamSoHeThong WHERE ID_tham_so = N'So_Sv_Min_Lop_TC_Mo'")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9904")
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
             DeleteRegistrations(ids)
         End Try

@@ -15,21 +15,22 @@ Namespace ESS.Bussines
                    "AND (@khoa = 0 OR c.ID_khoa = @khoa) AND (@ng = 0 OR c.ID_chuyen_nganh IN (SELECT ID_chuyen_nganh FROM dmChuyenNganh WHERE ID_nganh = @ng))"
         End Function
 
-        Private Shared Function Counts(suffix As String, prog As String) As String
-            Return "SELECT ct.ID_dt, ct.ID_mon, COUNT(*) AS so_sv" & suffix & "_ctdt, " &
+        Private Shared Function Counts(suffix As String, prog As String, Optional byKhoa As Boolean = False) As String
+            Return "SELECT ct.ID_dt, ct.ID_mon, " & If(byKhoa, "c.Khoa_hoc, ", "") & "COUNT(*) AS so_sv" & suffix & "_ctdt, " &
                 "SUM(CASE WHEN ct.Ky_thu <= (YEAR(GETDATE()) - c.Khoa_hoc) * 2 + 1 THEN 1 ELSE 0 END) AS so_sv" & suffix & "_duoc_dk, " &
                 "SUM(CASE WHEN " & Best & " IS NOT NULL THEN 1 ELSE 0 END) AS so_sv" & suffix & "_co_diem, " &
                 "SUM(CASE WHEN " & Best & " >= 4 THEN 1 ELSE 0 END) AS so_sv" & suffix & "_dat, " &
-                "SUM(CASE WHEN " & Best & " >= 4 AND " & Best & " < 5.5 THEN 1 ELSE 0 END) AS so_sv" & suffix & "_caithien " & Base(prog) & " GROUP BY ct.ID_dt, ct.ID_mon"
+                "SUM(CASE WHEN " & Best & " >= 4 AND " & Best & " < 5.5 THEN 1 ELSE 0 END) AS so_sv" & suffix & "_caithien " & Base(prog) & " GROUP BY ct.ID_dt, ct.ID_mon" & If(byKhoa, ", c.Khoa_hoc", "")
         End Function
 
         Private Shared Function Ps(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, Optional ID_cn As Object = 0, Optional Ky_thu As Integer = 0, Optional ID_khoa As Object = 0, Optional ID_nganh As Object = 0) As SqlParameter()
             Return {P("@he", N(ID_he)), P("@tu", N(Tu_khoa)), P("@den", If(N(Den_khoa) = 0, 9999, N(Den_khoa))), P("@cn", N(ID_cn)), P("@ky", Ky_thu), P("@khoa", N(ID_khoa)), P("@ng", N(ID_nganh))}
         End Function
 
-        Private Shared Function Core(ps() As SqlParameter) As DataTable
-            Dim main As DataTable = Q(Counts("", "c.ID_dt"), ps.Select(Function(x) New SqlParameter(x.ParameterName, x.Value)).ToArray)
-            Dim n2 As DataTable = Q(Counts("_n2", "ds.ToChuyenNganh"), ps.Select(Function(x) New SqlParameter(x.ParameterName, x.Value)).ToArray)
+        ' byKhoa: one row per intake (Khoa_hoc) of each programme subject.
+        Private Shared Function Core(ps() As SqlParameter, Optional byKhoa As Boolean = False) As DataTable
+            Dim main As DataTable = Q(Counts("", "c.ID_dt", byKhoa), ps.Select(Function(x) New SqlParameter(x.ParameterName, x.Value)).ToArray)
+            Dim n2 As DataTable = Q(Counts("_n2", "ds.ToChuyenNganh", byKhoa), ps.Select(Function(x) New SqlParameter(x.ParameterName, x.Value)).ToArray)
             Dim info As DataTable = Q("SELECT ct.ID_dt, ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh AS so_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Ky_thu, " &
                                       "CASE WHEN ct.Mon_nganh = 1 THEN 'X' ELSE '' END AS Mon_nganh FROM PLAN_ChuongTrinhDaoTaoChiTiet ct JOIN dmMonHoc dm ON dm.ID_mon = ct.ID_mon")
             Dim res As DataTable = info.Clone
@@ -42,7 +43,7 @@ Namespace ESS.Bussines
             Dim keys As New Dictionary(Of String, DataRow)
             For Each src In {main, n2}
                 For Each r As DataRow In src.Rows
-                    Dim k As String = r("ID_dt").ToString & "_" & r("ID_mon").ToString
+                    Dim k As String = r("ID_dt").ToString & "_" & r("ID_mon").ToString & If(byKhoa, "_" & r("Khoa_hoc").ToString, "")
                     Dim row As DataRow = Nothing
                     If Not keys.TryGetValue(k, row) Then
                         row = res.NewRow
@@ -53,6 +54,7 @@ Namespace ESS.Bussines
                         For Each c As DataColumn In res.Columns
                             If c.ColumnName.StartsWith("so_sv") Then row(c) = 0
                         Next
+                        If byKhoa Then row("Khoa_hoc") = r("Khoa_hoc")
                         res.Rows.Add(row) : keys(k) = row
                     End If
                     For Each c As DataColumn In src.Columns
@@ -64,11 +66,11 @@ Namespace ESS.Bussines
         End Function
 
         Public Function ThongKeSoLieuDuBao(ID_he As Object, Tu_khoa As Object, Den_khoa As Object) As DataTable
-            Return Core(Ps(ID_he, Tu_khoa, Den_khoa))
+            Return Core(Ps(ID_he, Tu_khoa, Den_khoa), True)
         End Function
 
         Public Function ThongKeSoLieuDuBao_ChuyenNganh(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, ID_chuyen_nganh As Object) As DataTable
-            Return Core(Ps(ID_he, Tu_khoa, Den_khoa, ID_chuyen_nganh))
+            Return Core(Ps(ID_he, Tu_khoa, Den_khoa, ID_chuyen_nganh), True)
         End Function
 
         ' Per subject of a programme term Ky_thu for the faculty / branch / major (Khoa_hoc 0 = all intakes): so_sv = students concerned.
