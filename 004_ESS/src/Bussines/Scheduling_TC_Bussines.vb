@@ -302,7 +302,7 @@ Namespace ESS.Bussines
         ' The sessions as the class grids show them: day from 2 (Thu), periods from 1 (Tu_tiet..Den_tiet), shift as CaID, none = empty; no room / lecturer = 0.
         Private Shared Function Luoi(dt As DataTable) As DataTable
             For Each c In {"Chon", "CaID", "Tu_tiet", "Den_tiet"}
-                dt.Columns.Add(c, GetType(Integer))
+                If Not dt.Columns.Contains(c) Then dt.Columns.Add(c, GetType(Integer))
             Next
             For Each r As DataRow In dt.Rows
                 Dim placed As Boolean = N(r("Thu"), -1) >= 0 AndAlso N(r("Tiet"), -1) >= 0
