@@ -993,7 +993,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
                         ' SQL Server style 103 reads dd/mm/yyyy. The Date values are concatenated
                         ' in their current-culture form, so that form must put the day first for
                         ' these dates to be stored as intended.
-                        SQL = "UPDATE PLAN_LOPTINCHI_TC SET So_tiet_tuan=" & socaTuan & ", Tu_ngay=convert(date,'" & mTu_ngay.ToString("dd/MM/yyyy") & "',103), Den_ngay=convert(date,'" & ngayketthuc.ToString("dd/MM/yyyy") & "',103) WHERE ID_lop_tc=" & dv(i)("ID_lop_tc")
+                        SQL = "UPDATE PLAN_LOPTINCHI_TC SET So_tiet_tuan=" & socaTuan & ", Tu_ngay=convert(date,'" & mTu_ngay.Date & "',103), Den_ngay=convert(date,'" & ngayketthuc.Date & "',103) WHERE ID_lop_tc=" & dv(i)("ID_lop_tc")
                         classDanhMuc.Execute(SQL)
                     End If
                 End If

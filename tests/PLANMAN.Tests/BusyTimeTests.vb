@@ -149,7 +149,10 @@ Public Class BusyTimeTests
         Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Thuc_hanh, Ky_hieu_lop_tc) VALUES (" & idMon & ", " & ky & ", 3, 30, 15, N'KG-M1')")
         Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, So_sv_min, So_sv_max, Huy_lop) VALUES (" & monTc & ", N'KG-M1-01', 1, 20, 60, 0)")
         Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay) VALUES (" & lopTc & ", 2, 1, 3, 1, 15, '" & year & "-09-03', '" & year & "-12-16')")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Try
+            ' The school's computers write dates day first (the plan's SQL reads them with style 103).
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
             Assert.True(Program.SignIn("admin"))
             Dim tieuDe = NewId("INSERT INTO SYS_BaoCaoTieuDe (UserID, Tieu_de_Ten_truong) VALUES (N'" & gobjUser.UserID & "', N'TRƯỜNG THỬ KG')")
             Using frm As New lorlaVia_KeHoachGiangDay_LopTinCHi(), answer As New ModalForms(
@@ -192,6 +195,7 @@ Public Class BusyTimeTests
             Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & tieuDe)
             Assert.Equal({"KG-M1 (N02):1"}, Connect.SelectTable("SELECT Ten_lop_hp, STT_lop FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)).ToArray())
         Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
             Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE Tieu_de_Ten_truong = N'TRƯỜNG THỬ KG'")
             Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
             Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc)
