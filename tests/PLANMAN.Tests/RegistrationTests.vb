@@ -82,6 +82,27 @@ Public Class RegistrationTests
         End Try
     End Sub
 
+    ' The class tree groups the classes of an intake under one node per speciality, whatever their names.
+    <Fact>
+    Public Sub ChoNhieu_ClassTreeHasOneNodePerSpecialityOfAnIntake()
+        Dim he = Id("INSERT INTO dmHe (Ten_he) VALUES (N'DK-Hệ')")
+        Dim cn = {Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN1')"), Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN2')")}
+        Try
+            For i As Integer = 1 To 3
+                Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, Ra_truong) VALUES (N'DK-A" & i & "', " & he & ", 1, 2099, " & cn(1 - i Mod 2) & ", 0)")
+            Next
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DangKyLopHocPhanTinChiChoNhieu()
+                frm.Show()
+                Dim khoa = frm.TreeViewLop1.trvLop.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Hệ: DK-Hệ").Nodes(0)
+                Assert.Equal({"C.Ngành: DK-CN1", "C.Ngành: DK-CN2"}, khoa.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
+                Assert.Equal(2, khoa.Nodes(0).Nodes.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_he = " & he & vbCrLf & "DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh IN (" & cn(0) & ", " & cn(1) & ")" & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ChoNhieu_CancelsTheTickedRegistrationOfTheTickedStudents()
         Dim k = MakeData()

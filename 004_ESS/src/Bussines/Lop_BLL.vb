@@ -73,7 +73,7 @@ Namespace ESS.Bussines
             Dim ps As New List(Of SqlParameter)
             Dim extra As String = " AND ISNULL(l.Ra_truong,0) = 0"
             If dsID_lops IsNot Nothing AndAlso dsID_lops.Trim <> "" AndAlso dsID_lops.Trim <> "0" Then extra &= " AND l.ID_lop IN (" & InList("x", dsID_lops, ps) & ")"
-            Return Sel(LopCols, extra, "h.Ten_he, l.Khoa_hoc, l.Ten_lop", ps.ToArray)
+            Return Sel(LopCols, extra, "h.Ten_he, l.ID_he, l.Khoa_hoc, l.ID_chuyen_nganh, l.Ten_lop", ps.ToArray)
         End Function
 
         Public Function Danh_sach_lop_he_khoa_hoc(ID_he As Integer, Khoa_hoc As Integer) As DataTable
