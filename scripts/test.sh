@@ -8,8 +8,13 @@ export MONO_IOMAP=all
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 out=$(mktemp)
 set +e
-xvfb-run -a mono "$runner" tests/PLANMAN.Tests/bin/Debug/PLANMAN.Tests.dll -parallel none 2>&1 | tee "$out"
-rc=${PIPESTATUS[0]}
+# Mono's libgdiplus now and then aborts in native font code (a runtime fault, not a test's): such a run is made once more.
+export MONO_DEBUG=no-gdb-backtrace
+for attempt in 1 2; do
+  timeout 600 xvfb-run -a mono "$runner" tests/PLANMAN.Tests/bin/Debug/PLANMAN.Tests.dll -parallel none 2>&1 | tee "$out"
+  rc=${PIPESTATUS[0]}
+  grep -q "Native Crash Reporting" "$out" || break
+done
 set -e
 awk '/Total: [0-9]+/ { gsub(",", ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t = $(i+1); if ($i == "Failed:") f = $(i+1); if ($i == "Errors:") e = $(i+1) } }
      END { if (t != "") printf "Tests: %d passed, %d failed\n", t - f - e, f + e }' "$out"
