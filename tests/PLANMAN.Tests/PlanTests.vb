@@ -423,4 +423,40 @@ Public Class PlanTests
             mdlCommon.gOptionSettingReport = New OptionSettingReport()
         End Try
     End Sub
+
+    ' The clinical placement plan of a term: each department's group shows the classes placed in its weeks.
+    <Fact>
+    Public Sub LapKeHoachThucTapLamSang_ShowsTheClassesPlacedInTheWeeks()
+        Const namHoc As String = "2072-2073"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn lâm sàng')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'LS-LOP1', 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'LS-M1', N'Môn lâm sàng', " & idBm & ")")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_tap) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 1)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLamSang (ID_kh_mon, ID_bm, Nhom, Tu_tuan, Den_tuan, Ca_hoc) VALUES (" & idKhMon & ", " & idBm & ", 1, 2, 2, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = OnModal(seen, Sub(d)
+                                             If Not TypeOf d Is frmLapKeHoachThucTapLamSangOpen Then Return
+                                             d.Controls.OfType(Of ComboBox)().First().SelectedValue = "1;" & namHoc
+                                             d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Mở").PerformClick()
+                                         End Sub), frm As New frmLapKeHoachThucTapLamSangList()
+                frm.Show()
+                frm.cmdOpen.PerformClick()
+                Dim fg = frm.fg
+                Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Bo_mon")) = "Bộ môn lâm sàng")
+                Assert.Equal("", Convert.ToString(fg(r, "T." & plan(1))))
+                Assert.Equal("LS-LOP1", Convert.ToString(fg(r, "T." & plan(2))))
+            End Using
+            Assert.Equal(1, seen.Count)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
