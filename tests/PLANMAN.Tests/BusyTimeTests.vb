@@ -17,8 +17,8 @@ Public Class BusyTimeTests
         Dim idCb As String = "00000000-0000-0000-0000-0000000000b1"
         Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
         Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & namHoc & "', 1, 2)")
-        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '2030-09-02', '2030-09-08'), (" &
-                        idKh & ", 2, '2030-09-09', '2030-09-15'), (" & idKh & ", 3, '2030-09-16', '2030-09-22')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '2020-09-02', '2020-09-08'), (" &
+                        idKh & ", 2, '2020-09-09', '2020-09-15'), (" & idKh & ", 3, '2020-09-16', '2020-09-22')")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & idCb & "', N'GV-BAN', N'Giảng viên bận', 1)")
         Try
             Assert.True(Program.SignIn("admin"))
@@ -30,9 +30,9 @@ Public Class BusyTimeTests
                 Assert.Equal({1, 2}, CType(frm.cmbTuan_thu.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("Tuan_thu"))).ToArray())
                 frm.cmdAdd.PerformClick()
                 frm.cmbTuan_thu.SelectedValue = 2
-                Assert.Equal(New Date(2030, 9, 9), frm.dtpNgay.MinDate)
+                Assert.Equal(New Date(2020, 9, 9), frm.dtpNgay.MinDate)
                 frm.cmbID_cb.SelectedValue = idCb
-                frm.dtpNgay.Value = New Date(2030, 9, 11)
+                frm.dtpNgay.Value = New Date(2020, 9, 11)
                 frm.txtNoi_dung.Text = "Họp"
                 frm.txtTu_tiet.Value = 1
                 frm.txtDen_tiet.Value = 3
@@ -45,7 +45,7 @@ Public Class BusyTimeTests
                 frm.txtNoi_dung.Text = "Họp khoa"
                 frm.cmdSave.PerformClick()
                 Dim row = Connect.SelectTable("SELECT Tuan_thu, Ngay, Noi_dung, Tu_tiet, Den_tiet FROM PLAN_SuKienKhacGiaoVienTinChi_TC WHERE ID_cb = N'" & idCb & "' AND ID_kh = " & idKh).Rows(0)
-                Assert.Equal({"2", "11/09/2030", "Họp khoa", "1", "3"}, {CStr(row(0)), CDate(row(1)).ToString("dd/MM/yyyy"), CStr(row(2)), CStr(row(3)), CStr(row(4))})
+                Assert.Equal({"2", "11/09/2020", "Họp khoa", "1", "3"}, {CStr(row(0)), CDate(row(1)).ToString("dd/MM/yyyy"), CStr(row(2)), CStr(row(3)), CStr(row(4))})
                 frm.cmdDelete.PerformClick()
                 Assert.Equal(0, view.RowCount)
                 Assert.Contains(answer.Seen, Function(s) s.Contains("xóa thành công"))

@@ -7,6 +7,7 @@ Namespace ESS.Bussines
     Public Class SukienTCCollection
         Friend ReadOnly Items As New List(Of ESSSu_kien)
         Friend ReadOnly Rows As New List(Of DataRow)
+        Friend Table As DataTable
 
         Public ReadOnly Property Count As Integer
             Get
@@ -38,7 +39,7 @@ Namespace ESS.Bussines
         End Function
 
         Public Function Mapping(idx As IEnumerable(Of Integer)) As DataTable
-            Dim dt As DataTable = If(Rows.Count > 0, Rows(0).Table.Clone, New DataTable)
+            Dim dt As DataTable = If(Table IsNot Nothing, Table.Clone, New DataTable)
             If Not dt.Columns.Contains("idx_sk") Then dt.Columns.Add("idx_sk", GetType(Integer))
             For Each i In idx
                 Dim r As DataRow = dt.NewRow
@@ -106,6 +107,7 @@ Namespace ESS.Bussines
                 "WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop, s.ID",
                 P("@k", Ky_dang_ky))
             dt.Columns.Add("idx_sk", GetType(Integer))
+            ds_sukiens.Table = dt
             For Each r As DataRow In dt.Rows
                 r("idx_sk") = ds_sukiens.Count
                 ds_sukiens.Items.Add(New ESSSu_kien With {.ID_lop_tc = N(r("ID_lop_tc")), .Thu = N(r("Thu"), -1), .Tiet = N(r("Tiet"), -1), .So_tiet = N(r("So_tiet")), .Ca_hoc = N(r("Ca_hoc")),
