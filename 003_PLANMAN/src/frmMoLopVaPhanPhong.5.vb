@@ -100,7 +100,7 @@ Partial Public Class frmMoLopVaPhanPhong
                         ' then remain.
                         Dim _ID_bm As Integer = IIf(IsNumeric(arrMon(0)("ID_bm")), arrMon(0)("ID_bm"), 0)
                         For I As Integer = dtGiaoVien.Rows.Count - 1 To 0 Step -1
-                            If dtGiaoVien.Rows(I)("ID_bm").ToString() = _ID_bm Then Continue For
+                            If dtGiaoVien.Rows(I)("ID_bm").ToString() = _ID_bm.ToString() Then Continue For
                             dtGiaoVien.Rows.RemoveAt(I)
                         Next
                     End If

@@ -121,6 +121,9 @@ Public Class TimetableScreenTests
     Public Sub MoLopVaPhanPhong_ListsThePeriodsCreditClasses()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = MakeCreditClass(ids)
+        Const gv As String = "00000000-0000-0000-0000-00000000b0c2"
+        Connect.Execute("UPDATE dmMonHoc SET ID_bm = 9031 WHERE ID_mon = " & tc(1))
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'" & gv & "', N'GV-ML', N'Giảng viên bộ môn', 9031, 1)")
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New frmMoLopVaPhanPhong(), answer As New TimetableGridTests.Modals()
@@ -134,6 +137,9 @@ Public Class TimetableScreenTests
                 Dim h = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
                 Assert.Equal({"TKB-TC", "Môn tín chỉ TKB", "TKB-TC.1", "P-TKB", "1", "2"}, {"Ky_hieu", "Ten_mon", "Ten_lop_tc", "Ten_phong", "Tu_tuan", "Den_tuan"}.Select(Function(c) v.GetRowCellValue(h, c).ToString()))
                 Assert.Empty(answer.Seen)
+                v.FocusedRowHandle = h
+                Dim g = frm.grvGiaoVien
+                Assert.Equal({"Giảng viên bộ môn"}, Enumerable.Range(0, g.DataRowCount).Select(Function(i) CStr(g.GetRowCellValue(i, "Ho_ten"))))
                 v.SetRowCellValue(h, "Chon", True)
                 frm.btnThoiKhoaBieuLopTinChi.PerformClick()
                 Dim texts = TimetableGridTests.ReportTexts()
@@ -142,6 +148,7 @@ Public Class TimetableScreenTests
                 Assert.Contains("P-TKB", texts)
             End Using
         Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
             DropCreditClass(tc)
             TimetableGridTests.DropPlan(ids)
         End Try
