@@ -57,12 +57,8 @@ Public Class frmGiaoVien
     End Sub
 
     Private Shared Sub Nap(ByVal cmb As ComboBox, ByVal sql As String)
-        Dim dt As DataTable = Connect.SelectTable(sql)
         cmb.DropDownStyle = ComboBoxStyle.DropDownList
-        cmb.DisplayMember = dt.Columns(1).ColumnName
-        cmb.ValueMember = dt.Columns(0).ColumnName
-        cmb.DataSource = dt
-        cmb.SelectedIndex = -1
+        FillCombo(cmb, sql)
     End Sub
 
     Private Shared Sub Chon(ByVal cmb As ComboBox, ByVal id As Integer)

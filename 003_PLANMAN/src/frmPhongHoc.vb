@@ -46,12 +46,8 @@ Public Class frmPhongHoc
     End Sub
 
     Private Shared Sub Nap(ByVal cmb As ComboBox, ByVal sql As String, ParamArray p As SqlClient.SqlParameter())
-        Dim dt As DataTable = Connect.SelectTable(sql, p)
         cmb.DropDownStyle = ComboBoxStyle.DropDownList
-        cmb.DisplayMember = dt.Columns(1).ColumnName
-        cmb.ValueMember = dt.Columns(0).ColumnName
-        cmb.DataSource = dt
-        cmb.SelectedIndex = -1
+        FillCombo(cmb, Connect.SelectTable(sql, p))
     End Sub
 
     Private Sub NapNha()
