@@ -294,7 +294,15 @@ Namespace ESS.Bussines
 
         Public Function XuatBaocao_KehoachMon_TKB_Chitiet(ID_khs As String, Hoc_ky As Integer, Nam_hoc As String, dsID_lops As String, Tu_tuan As Integer, Den_tuan As Integer,
                                                           LichThi As Boolean, ID_he As Integer, Khoa_hoc As Integer) As DataTable
-            Return Baocao_KehoachMon_Chitiet(ID_khs, Hoc_ky, Nam_hoc, dsID_lops, Tu_tuan, Den_tuan, LichThi, ID_he, Khoa_hoc, False)
+            ' The export's grid and report read the department, lecturer and room under these names, and the periods not yet placed in a week.
+            Dim dt As DataTable = Baocao_KehoachMon_Chitiet(ID_khs, Hoc_ky, Nam_hoc, dsID_lops, Tu_tuan, Den_tuan, LichThi, ID_he, Khoa_hoc, False)
+            For Each c In {"Ten_bo_mon", "Ten_giang_vien", "Phong_hoc", "Ly_thuyet_con_lai", "Thuc_hanh_con_lai"} : dt.Columns.Add(c, GetType(String)) : Next
+            For Each r As DataRow In dt.Rows
+                Dim sums As DataTable = Q("SELECT ISNULL(SUM(ISNULL(So_tiet_ly_thuyet, So_tiet)), 0), ISNULL(SUM(So_tiet_thuc_hanh), 0) FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = @m", P("@m", N(r("ID_kh_mon"))))
+                r("Ten_bo_mon") = Str(r("Bo_mon")) : r("Ten_giang_vien") = Str(r("Ho_ten")) : r("Phong_hoc") = Str(r("So_phong"))
+                r("Ly_thuyet_con_lai") = N(r("Ly_thuyet")) - N(sums.Rows(0)(0)) : r("Thuc_hanh_con_lai") = N(r("Thuc_hanh")) - N(sums.Rows(0)(1))
+            Next
+            Return dt
         End Function
 
         ' Long form for printing: one row per subject plan and week (ID_kh_tuan, Tuan_thu, Tu_ngay, Den_ngay, So_tiet).

@@ -1,0 +1,77 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The plans' prints and exports: the term timetable export, the year-plan open dialog and the subject-plan screen's prints.
+<Collection("Program")>
+Public Class KeHoachPrintTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' A year plan whose term 1 runs weeks 1 to n; returns the plan id and the week ids.
+    Private Shared Function NewTerm(namHoc As String, n As Integer) As Integer()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & namHoc & "', 1, " & n & ")")
+        Dim start = New Date(CInt(namHoc.Substring(0, 4)), 9, 4)
+        Return {idKh}.Concat(Enumerable.Range(1, n).Select(Function(t) NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", " & t & ", '" &
+            start.AddDays(7 * t - 7).ToString("yyyy-MM-dd") & "', '" & start.AddDays(7 * t - 1).ToString("yyyy-MM-dd") & "')"))).ToArray()
+    End Function
+
+    ' Types the path into a save dialog and saves.
+    Private Shared Sub SaveAs(f As Form, file As String)
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+        Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then Return
+        box.Text = file
+        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub XuatTKB_ShowsTheTermsSubjectsByWeek_PrintsAndExportsThem()
+        Const namHoc As String = "2070-2071"
+        Dim plan = NewTerm(namHoc, 20)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TKB-LOP1', 70, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-M1', N'Môn xuất TKB')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TKB-CB1', N'TKB-CB1', N'Giảng viên TKB', 1)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, STT_mon, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 0, 1, N'TKB-CB1')")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & idKhMon & ", " & plan(3) & ", 4)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As List(Of String), file = IO.Path.Combine(IO.Path.GetTempPath(), "TKB-" & Guid.NewGuid().ToString("N") & ".xlsx")
+            Using frm As New frmKeHoachMonChiTiet_Xuat_TKB(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmKeHoachMonChiTietOpen Then
+                                                           CType(d, frmKeHoachMonChiTietOpen).luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                           CType(d, frmKeHoachMonChiTietOpen).cmdOpen.PerformClick()
+                                                       Else
+                                                           SaveAs(d, file)
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.cmdOpen.PerformClick()
+                Dim fg = frm.fg
+                Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, 0)) = "Môn xuất TKB")
+                Assert.Equal({"Giảng viên TKB", "4", "26"}, {CStr(fg(r, 7)), CStr(fg(r, "T." & plan(3))), CStr(fg(r, 4))})
+                frm.rptBaocao_TKB.PerformClick()
+                texts = PlanTests.PreviewTexts()
+                frm.btnXuat_TKB.PerformClick()
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Equal({"Môn xuất TKB", "30", "0", "Giảng viên TKB"}, texts.SkipWhile(Function(t) t <> "Môn xuất TKB").Take(4))
+            Assert.Contains("4", texts)
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim ws = pkg.Workbook.Worksheets(1)
+                Assert.Contains(ws.Cells.Select(Function(c) c.Text), Function(t) t = "Môn xuất TKB")
+            End Using
+            IO.File.Delete(file)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'TKB-CB1'")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+End Class
