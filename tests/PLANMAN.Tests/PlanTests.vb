@@ -239,6 +239,44 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' The year plan's open dialog lists the levels of the classes planned in the year's first term; the level chosen
+    ' there limits the classes the year plan shows.
+    <Fact>
+    Public Sub KeHoachNamOpen_ListsThePlannedClassesLevels_AndOpensThePlanForTheChosenOne()
+        Const namHoc As String = "2068-2069"
+        Dim plan = NewTermPlan(namHoc)
+        Dim hes = {"Hệ mở A", "Hệ mở B"}.Select(Function(t) NewId("INSERT INTO dmHe (Ten_he) VALUES (N'" & t & "')")).ToArray()
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'Ø', N'Học mở')")
+        Dim lops = {0, 1}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'MO-LOP" & i & "', " & hes(i) & ", 68, 0)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & lops(0) & ", " & plan(1) & ", " & idKyHieu & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), levels As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = OnModal(seen, Sub(d)
+                                             Dim o = TryCast(d, frmKeHoachNamOpen_New)
+                                             If o Is Nothing Then Return
+                                             o.luNamHoc.EditValue = plan(0)
+                                             levels.AddRange(CType(o.luID_he.Properties.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Ten_he"))))
+                                             o.luID_he.EditValue = hes(0)
+                                             o.cmdOpen.PerformClick()
+                                         End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                Dim view = frm.grvDanhSach
+                Assert.Equal({"MO-LOP0"}, Enumerable.Range(0, view.RowCount).Select(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop"))).Where(Function(t) t.StartsWith("MO-")))
+            End Using
+            Assert.Equal(1, seen.Count)
+            Assert.Equal({"Hệ mở A"}, levels)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he IN (" & String.Join(",", hes) & ")")
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Copying a class's year plan to the ticked classes of its level, intake and specialisation.
     <Fact>
     Public Sub KeHoachNam_SaoChepTheoLop_CopiesAClassesWeeksToTheTickedClasses()

@@ -15,7 +15,10 @@ Namespace ESS.Bussines
         End Sub
 
         Public Function Load_KeHoachNam_List() As DataTable
-            Return Q("SELECT ID_kh, Nam_hoc, CAST(LEFT(Nam_hoc,4) AS INT) AS Nam FROM PLAN_KeHoachNam ORDER BY Nam_hoc DESC")
+            ' Hoc_ky: the year's first term (0 without terms); Tu_ngay/Den_ngay: its weeks' span, as dd/MM/yyyy text.
+            Return Q("SELECT n.ID_kh, n.Nam_hoc, CAST(LEFT(n.Nam_hoc,4) AS INT) AS Nam, ISNULL((SELECT MIN(k.Hoc_ky) FROM PLAN_KeHoachKy k WHERE k.Nam_hoc = n.Nam_hoc), 0) AS Hoc_ky, " &
+                "ISNULL(CONVERT(NVARCHAR(10), (SELECT MIN(w.Tu_ngay) FROM PLAN_KeHoachTuan w WHERE w.ID_kh = n.ID_kh), 103), '') AS Tu_ngay, " &
+                "ISNULL(CONVERT(NVARCHAR(10), (SELECT MAX(w.Den_ngay) FROM PLAN_KeHoachTuan w WHERE w.ID_kh = n.ID_kh), 103), '') AS Den_ngay FROM PLAN_KeHoachNam n ORDER BY n.Nam_hoc DESC")
         End Function
 
         ' Terms with their plan year and week range; Value = "Hoc_ky;Nam_hoc", Display = "Học kỳ n năm học ...".
