@@ -10,7 +10,7 @@ BEGIN
         SELECT @Tu_tuan = Tu_tuan, @Den_tuan = Den_tuan FROM dbo.PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = @Ky_dang_ky
     IF @Tu_tuan IS NULL
         SELECT @Tu_tuan = Tu_tuan, @Den_tuan = Den_tuan FROM dbo.PLAN_KeHoachKy WHERE Hoc_ky = @Hoc_ky AND Nam_hoc = @Nam_hoc
-    SELECT a.ID_kh_tuan, a.ID_kh, a.Tuan_thu, a.Tu_ngay, a.Den_ngay, b.Nam_hoc
+    SELECT a.ID_kh_tuan, a.ID_kh, a.Tuan_thu, a.Tu_ngay, a.Den_ngay, b.Nam_hoc, ROW_NUMBER() OVER (ORDER BY a.Tuan_thu) AS Tuan_thu_trong_dot
     FROM dbo.PLAN_KeHoachTuan a JOIN dbo.PLAN_KeHoachNam b ON b.ID_kh = a.ID_kh
     WHERE b.Nam_hoc = @Nam_hoc AND (@Tu_tuan IS NULL OR a.Tuan_thu BETWEEN @Tu_tuan AND @Den_tuan)
     ORDER BY a.Tuan_thu
@@ -59,7 +59,7 @@ GO
 CREATE PROCEDURE dbo.PLAN_KeHoachMonChiTiet_LoadByBoMon @Hoc_ky INT, @Nam_hoc NVARCHAR(20), @ID_bm INT = 0
 AS
 BEGIN
-    SELECT a.*, t.Tuan_thu, b.ID_lop, b.ID_mon
+    SELECT a.*, a.So_tiet AS Tong_tiet, t.Tuan_thu, b.ID_lop, b.ID_mon
     FROM dbo.PLAN_KehoachMonChiTiet a
     JOIN dbo.PLAN_KeHoachMon b ON b.ID_kh_mon = a.ID_kh_mon
     JOIN dbo.dmMonHoc m ON m.ID_mon = b.ID_mon

@@ -74,4 +74,51 @@ Public Class KeHoachPrintTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' The department progress prints of the subject-plan screen, for the chosen credit period and the ticked department:
+    ' the department's subjects with their classes, lecturer and weekly periods.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_PrintsTheDepartmentsProgress_ByClassAndByLecturer()
+        Const namHoc As String = "2066-2067"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn tiến độ')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa tiến độ')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_khoa, Khoa_hoc, Ra_truong) VALUES (N'TD-LOP1', " & idKhoa & ", 66, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'TD-M1', N'Môn tiến độ', " & idBm & ")")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TD-CB1', N'TD-CB1', N'Giảng viên tiến độ', 1)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Tong_so_tiet, STT_mon, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 30, 1, N'TD-CB1')")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & idKhMon & ", " & plan(2) & ", 7)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan) VALUES (1, N'" & namHoc & "', 1, 1, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As New List(Of List(Of String))
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is lorlaVia_LuaChonBoMon Then Return
+                                                       Dim dv = CType(CType(d, lorlaVia_LuaChonBoMon).grvDanhSach.DataSource, DataView)
+                                                       dv.Cast(Of DataRowView).Single(Function(r) CInt(r("ID_bm")) = idBm)("Chon") = True
+                                                       CType(d, lorlaVia_LuaChonBoMon).btnLuu.PerformClick()
+                                                   End Sub)
+                frm.luDot.EditValue = ky
+                For Each bar In {frm.barKeHoachGiangDayBoMon, frm.barKeHoachGiangDayBoMonGroupCanBo}
+                    bar.PerformClick()
+                    texts.Add(PlanTests.PreviewTexts())
+                Next
+            End Using
+            Assert.Equal(3, seen.Count)
+            For Each t In texts
+                Assert.True({"Môn tiến độ", "TD-LOP1", "Giảng viên tiến độ", "7"}.All(Function(x) t.Contains(x)), String.Join("|", t))
+            Next
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'TD-CB1'")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class

@@ -55,7 +55,7 @@ Public Class PlanTests
     End Sub
 
     ' The subject-plan screen opened on term 1 of namHoc through its Open dialog.
-    Private Shared Function OpenTermPlan(namHoc As String, seen As List(Of String)) As frmKeHoachMonChiTietList_New
+    Friend Shared Function OpenTermPlan(namHoc As String, seen As List(Of String)) As frmKeHoachMonChiTietList_New
         Dim frm As New frmKeHoachMonChiTietList_New()
         frm.Show()
         Using open = OnModal(seen, Sub(d)
