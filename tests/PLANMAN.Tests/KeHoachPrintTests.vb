@@ -121,4 +121,104 @@ Public Class KeHoachPrintTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' A class of a level, faculty and specialisation, whose curriculum subject is planned in term 1 of namHoc with a
+    ' lecturer and 5 periods in the term's second week; returns the ids (He, Cn, Khoa, Dt, Mon, Lop, KhMon).
+    Private Shared Function NewPlannedClass(namHoc As String, plan As Integer()) As Integer()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ kế hoạch in')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN kế hoạch in')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa kế hoạch in')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (" & idHe & ")")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KI-M1', N'Môn kế hoạch in')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu) VALUES (" & idDt & ", " & idMon & ", 1)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_khoa, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'KI-LOP1', " & idHe & ", " & idCn & ", " & idKhoa & ", " & idDt & ", 64, 0)")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'KI-CB1', N'KI-CB1', N'Giảng viên kế hoạch in', 1)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, So_hoc_trinh, STT_mon, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 0, 2, 1, N'KI-CB1')")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh) VALUES (" & idKhMon & ", " & plan(2) & ", 5, 5, 0)")
+        Return {idHe, idCn, idKhoa, idDt, idMon, idLop, idKhMon}
+    End Function
+
+    Private Shared Sub DeletePlannedClass(ids As Integer(), namHoc As String)
+        Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & ids(6))
+        Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & ids(6))
+        Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'KI-CB1'")
+        Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & ids(5))
+        Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & ids(3))
+        Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & ids(3))
+        Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & ids(4))
+        Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & ids(2))
+        Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & ids(1))
+        Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & ids(0))
+        PlanTests.DeleteTermPlan(namHoc)
+    End Sub
+
+    ' The year's teaching plan by intake: per level, intake and subject, the periods of each week and their total.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_PrintsTheYearsTeachingPlanByIntake()
+        Const namHoc As String = "2064-2065"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewPlannedClass(namHoc, plan)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen)
+                frm.barKeHoachGiangDayNamHoc_KhoaHoc.PerformClick()
+                texts = PlanTests.PreviewTexts()
+            End Using
+            Assert.Equal(1, seen.Count)
+            Assert.Equal({"Hệ kế hoạch in", "64", "Môn kế hoạch in", "5", "", "5"}, texts.SkipWhile(Function(t) t <> "Hệ kế hoạch in").Take(6))
+        Finally
+            DeletePlannedClass(ids, namHoc)
+        End Try
+    End Sub
+
+    ' The year's subject plans exported per faculty: one sheet per faculty with its classes' subjects and lecturers.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ExportsTheYearsPlansPerFaculty()
+        Const namHoc As String = "2062-2063"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewPlannedClass(namHoc, plan)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "KHK-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen), answer = PlanTests.OnModal(seen, Sub(d) SaveAs(d, file))
+                frm.barKeHoachMonTheoKy.PerformClick()
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim ws = pkg.Workbook.Worksheets.Single()
+                Assert.Equal("Khoa kế hoạch in", ws.Name)
+                Dim cells = ws.Cells.Select(Function(c) c.Text).ToList()
+                Assert.True({"KI-LOP1", "Môn kế hoạch in", "Giảng viên kế hoạch in"}.All(Function(x) cells.Contains(x)), String.Join("|", cells))
+            End Using
+        Finally
+            IO.File.Delete(file)
+            DeletePlannedClass(ids, namHoc)
+        End Try
+    End Sub
+
+    ' The subject-plan grid exported to Excel: the grid as shown and its raw rows, one sheet each.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ExportsTheGridToExcel()
+        Const namHoc As String = "2060-2061"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewPlannedClass(namHoc, plan)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "KHX-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen), answer = PlanTests.OnModal(seen, Sub(d) SaveAs(d, file))
+                frm.barXuatExcel.PerformClick()
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Assert.Equal({"Giao diện xem", "Giao diện thô"}, pkg.Workbook.Worksheets.Select(Function(w) w.Name))
+                For Each ws In pkg.Workbook.Worksheets
+                    Assert.Contains(ws.Cells.Select(Function(c) c.Text), Function(t) t = "Môn kế hoạch in")
+                Next
+            End Using
+        Finally
+            IO.File.Delete(file)
+            DeletePlannedClass(ids, namHoc)
+        End Try
+    End Sub
 End Class
