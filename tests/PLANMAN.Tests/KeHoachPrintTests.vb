@@ -221,4 +221,107 @@ Public Class KeHoachPrintTests
             DeletePlannedClass(ids, namHoc)
         End Try
     End Sub
+
+    ' The year plan opened through its dialog on a class of a level with a symbol in the second week.
+    Private Shared Function OpenYearPlan(plan As Integer(), seen As List(Of String)) As frmLapKeHoachNamList_New
+        Dim frm As New frmLapKeHoachNamList_New()
+        frm.Show()
+        Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                   Dim o = CType(d, frmKeHoachNamOpen_New)
+                                                   o.luNamHoc.EditValue = plan(0)
+                                                   o.cmdOpen.PerformClick()
+                                               End Sub)
+            frm.btnMoKeHoach.PerformClick()
+        End Using
+        Return frm
+    End Function
+
+    Private Shared Function NewYearPlanClass(namHoc As String, plan As Integer()) As Integer()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ năm in')")
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'Ψ', N'Ôn thi in')")
+        Dim idNganh = NewId("INSERT INTO dmNganh (Ma_kh, Ma_nganh, Ten_nganh) VALUES (N'KN-MK', N'KN-N', N'Ngành năm in')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'CN năm in', " & idNganh & ")")
+        Dim nam = CInt(namHoc.Substring(0, 4))
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, Khoa_hoc, Nien_khoa, So_sv, Ra_truong) VALUES (N'KN-LOP1', " & idHe & ", " & idCn & ", " & (nam - 1) & ", N'" & (nam - 1) & "-" & (nam + 3) & "', 25, 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
+        Return {idHe, idKyHieu, idLop, idCn, idNganh}
+    End Function
+
+    Private Shared Sub DeleteYearPlanClass(ids As Integer(), namHoc As String)
+        Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & ids(2))
+        Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & ids(2))
+        Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & ids(1))
+        Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & ids(3))
+        Connect.Execute("DELETE FROM dmNganh WHERE ID_nganh = " & ids(4))
+        Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & ids(0))
+        PlanTests.DeleteTermPlan(namHoc)
+    End Sub
+
+    ' The year plan printed by field (its code per row of equal weeks) and for the whole school (its classes), with the
+    ' week symbols.
+    <Fact>
+    Public Sub LapKeHoachNam_PrintsThePlanBySpecialisationAndForTheWholeSchool()
+        Const namHoc As String = "2058-2059"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewYearPlanClass(namHoc, plan)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As New List(Of List(Of String))
+            Using frm = OpenYearPlan(plan, seen)
+                For Each bar In {frm.btnInKeHoachTheoNganh, frm.btnInKeHoachToanTruong}
+                    bar.PerformClick()
+                    texts.Add(PlanTests.PreviewTexts())
+                Next
+            End Using
+            Assert.Equal(1, seen.Count)
+            Assert.Contains("KN-MK", texts(0))
+            Assert.Contains("KN-LOP1", texts(1))
+            Assert.All(texts, Sub(t) Assert.Contains("Ψ", t))
+        Finally
+            DeleteYearPlanClass(ids, namHoc)
+        End Try
+    End Sub
+
+    ' The year plan exported: per level to Excel (the classes by year of study with their week symbols), and the grid
+    ' to Excel and to PDF.
+    <Fact>
+    Public Sub LapKeHoachNam_ExportsThePlanPerLevel_AndTheGrid()
+        Const namHoc As String = "2056-2057"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewYearPlanClass(namHoc, plan)
+        Dim files = {".xlsx", ".xlsx", ".pdf"}.Select(Function(x) IO.Path.Combine(IO.Path.GetTempPath(), "KN-" & Guid.NewGuid().ToString("N") & x)).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenYearPlan(plan, seen)
+                Dim bars = {frm.btnInKeHoachTheoHe, frm.btnXuatExcel, frm.btnXuatPdf}
+                For i = 0 To 2
+                    Dim f = files(i)
+                    Using answer = PlanTests.OnModal(seen, Sub(d) SaveAs(d, f))
+                        Try
+                            bars(i).PerformClick()
+                        Catch ex As System.ComponentModel.Win32Exception
+                            seen.Add("open: " & ex.Message)
+                        End Try
+                    End Using
+                Next
+            End Using
+            Assert.Equal(7, seen.Count)
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(files(0)))
+                Dim ws = pkg.Workbook.Worksheets.Single()
+                Assert.Equal("Hệ năm in", ws.Name)
+                Dim cells = ws.Cells.Select(Function(c) c.Text).ToList()
+                Assert.True({"NĂM II", "KN-LOP1", "Ψ"}.All(Function(x) cells.Contains(x)), String.Join("|", cells))
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(files(1)))
+                Assert.Contains(pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text), Function(t) t = "KN-LOP1")
+            End Using
+            Assert.StartsWith("%PDF", IO.File.ReadAllText(files(2)))
+        Finally
+            For Each f In files
+                IO.File.Delete(f)
+            Next
+            DeleteYearPlanClass(ids, namHoc)
+        End Try
+    End Sub
 End Class
