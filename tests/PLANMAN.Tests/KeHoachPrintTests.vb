@@ -18,13 +18,13 @@ Public Class KeHoachPrintTests
             start.AddDays(7 * t - 7).ToString("yyyy-MM-dd") & "', '" & start.AddDays(7 * t - 1).ToString("yyyy-MM-dd") & "')"))).ToArray()
     End Function
 
-    ' Types the path into a save dialog and saves.
-    Private Shared Sub SaveAs(f As Form, file As String)
+    ' Types the path into a save (or open) dialog and presses its button; other forms are left alone.
+    Private Shared Sub SaveAs(f As Form, file As String, Optional button As String = "Save")
         Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
         Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
         If box Is Nothing Then Return
         box.Text = file
-        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
     End Sub
 
     <Fact>
@@ -321,6 +321,73 @@ Public Class KeHoachPrintTests
             For Each f In files
                 IO.File.Delete(f)
             Next
+            DeleteYearPlanClass(ids, namHoc)
+        End Try
+    End Sub
+
+    ' Deleting the selected week of a class from the year plan, confirmed and saved.
+    <Fact>
+    Public Sub LapKeHoachNam_DeletesTheSelectedWeeksOfAClass()
+        Const namHoc As String = "2054-2055"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewYearPlanClass(namHoc, plan)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenYearPlan(plan, seen), answer As New Dialogs("Yes")
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KN-LOP1")
+                view.ClearSelection()
+                view.SelectCell(h, view.Columns("T." & plan(2)))
+                frm.cmdDelete.PerformClick()
+                frm.btnCapNhat.PerformClick()
+                Assert.Equal("", CStr(view.GetRowCellValue(h, "T." & plan(2))))
+                Assert.Equal(2, answer.Seen.Count)
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachLop WHERE ID_lop = " & ids(2))))
+        Finally
+            DeleteYearPlanClass(ids, namHoc)
+        End Try
+    End Sub
+
+    ' The year plan exported to Excel and read back: the import replaces the year's weeks of the file's classes by its
+    ' symbols.
+    <Fact>
+    Public Sub LapKeHoachNam_ExportsThePlan_AndImportsItBack()
+        Const namHoc As String = "2052-2053"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewYearPlanClass(namHoc, plan)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "KNI-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenYearPlan(plan, seen)
+                Using answer = PlanTests.OnModal(seen, Sub(d) SaveAs(d, file))
+                    frm.btnExport.PerformClick()
+                End Using
+                Connect.Execute("UPDATE PLAN_KeHoachLop SET ID_kh_tuan = " & plan(1) & " WHERE ID_lop = " & ids(2))
+                Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                           If TypeOf d Is frmImport Then
+                                                               Dim f = CType(d, frmImport)
+                                                               f.btnImport.PerformClick()
+                                                               f.cmbChonFile.SelectedIndex = 0
+                                                               f.btnDong_bo.PerformClick()
+                                                           ElseIf d.Controls.OfType(Of TextBox)().Any() Then
+                                                               d.Controls.OfType(Of TextBox)().First().Text = namHoc
+                                                               d.AcceptButton.PerformClick()
+                                                           ElseIf d.Text = "Xác nhận" Then
+                                                               d.AcceptButton.PerformClick()
+                                                           Else
+                                                               SaveAs(d, file, "Open")
+                                                           End If
+                                                       End Sub)
+                    frm.btnImport.PerformClick()
+                End Using
+            End Using
+            Assert.Equal("Thông báo: Thành công", seen.Last())
+            Assert.Equal({plan(2)}, Connect.SelectTable("SELECT ID_kh_tuan FROM PLAN_KeHoachLop WHERE ID_lop = " & ids(2)).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        Finally
+            IO.File.Delete(file)
             DeleteYearPlanClass(ids, namHoc)
         End Try
     End Sub
