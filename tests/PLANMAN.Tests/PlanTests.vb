@@ -277,6 +277,71 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' Creating a year plan from the year-plan screen: the year, its weeks from the given Monday and its two terms.
+    <Fact>
+    Public Sub LapKeHoachNam_CreatesAYearPlanWithItsWeeksAndTerms()
+        Const namHoc As String = "2048-2049"
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = OnModal(seen, Sub(d)
+                                             If Not TypeOf d Is frmLapKeHoachNamCreate Then Return
+                                             d.Controls.OfType(Of TextBox)().Single().Text = namHoc
+                                             d.Controls.OfType(Of DateTimePicker)().Single().Value = New Date(2048, 9, 7)
+                                             Dim nums = d.Controls.OfType(Of NumericUpDown)().ToList()
+                                             nums(0).Value = 6
+                                             nums(1).Value = 4
+                                             d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Tạo").PerformClick()
+                                         End Sub)
+                frm.Show()
+                frm.btnTaoMoi.PerformClick()
+            End Using
+            Assert.Equal(2, seen.Count)
+            Dim idKh = CInt(Connect.ExecuteScalar("SELECT ID_kh FROM PLAN_KeHoachNam WHERE Nam_hoc = N'" & namHoc & "'"))
+            Assert.Equal(New Date(2048, 10, 12), CDate(Connect.ExecuteScalar("SELECT MAX(Tu_ngay) FROM PLAN_KeHoachTuan WHERE ID_kh = " & idKh)))
+            Assert.Equal({"1:1-4", "2:5-6"}, Connect.SelectTable("SELECT Hoc_ky, Tu_tuan, Den_tuan FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & namHoc & "' ORDER BY Hoc_ky").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & "-" & r(2)))
+        Finally
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Creating the term's plan from the subject-plan screen: each subject plan of the term still without weeks gets its
+    ' periods spread evenly over the chosen weeks.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_CreatesTheTermPlan_SpreadingEachSubjectsPeriodsOverTheWeeks()
+        Const namHoc As String = "2046-2047"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TM-LOP1', 46, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TM-M1', N'Môn tạo mới')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 9, 4)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmKeHoachMonChiTietList_New(),
+                  answer = OnModal(seen, Sub(d)
+                                             If Not TypeOf d Is frmKeHoachMonChiTietCreate Then Return
+                                             Dim c = CType(d, frmKeHoachMonChiTietCreate)
+                                             c.luHocKy.EditValue = 1
+                                             c.luNamHoc.EditValue = namHoc
+                                             c.luTuTuan.EditValue = 1
+                                             c.luDenTuan.EditValue = 2
+                                             c.cmdCreate.PerformClick()
+                                         End Sub)
+                frm.Show()
+                frm.barTaoMoi.PerformClick()
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal({"5+2", "4+2"}, Connect.SelectTable("SELECT So_tiet_ly_thuyet, So_tiet_thuc_hanh FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " ORDER BY ID_kh_tuan").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "+" & r(1)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Copying a class's year plan to the ticked classes of its level, intake and specialisation.
     <Fact>
     Public Sub KeHoachNam_SaoChepTheoLop_CopiesAClassesWeeksToTheTickedClasses()
