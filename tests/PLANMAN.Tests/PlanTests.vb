@@ -342,6 +342,56 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' Choosing subjects automatically for the chosen classes: the class's curriculum subjects of this term (counted from
+    ' its intake year) not yet planned are added with the curriculum's periods; then the focused one is deleted.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ChoosesTheCurriculumsTermSubjects_AndDeletesOne()
+        Const namHoc As String = "2044-2045"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'H', N'Học tự động')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (NULL)")
+        Dim mons = {"TD-A", "TD-B"}.Select(Function(k) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & k & "', N'Môn " & k & "')")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & idDt & ", " & mons(0) & ", 3, 30, 15, 3), (" & idDt & ", " & mons(1) & ", 4, 20, 0, 2)")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ chọn tự động')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_dt, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'TD-LOP1', " & idHe & ", " & idDt & ", 43, N'2043-2047', 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(1) & ", " & idKyHieu & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is lorlaVia_ChonLops Then
+                                                 Dim c = CType(d, lorlaVia_ChonLops)
+                                                 c.cmbHe.SelectedValue = idHe
+                                                 CType(c.grcDanhSachLop.DataSource, DataTable).Select("ID_lop = " & idLop)(0)("Chon") = True
+                                                 c.btnAdd.PerformClick()
+                                                 c.btnLuu.PerformClick()
+                                             ElseIf d.AcceptButton IsNot Nothing Then
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub)
+                frm.barChonMonTuDong.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "TD-LOP1")
+                Assert.Equal({"TD-A", "30", "15"}, {view.GetRowCellValue(h, "Ky_hieu"), view.GetRowCellValue(h, "Ly_thuyet")?.ToString, view.GetRowCellValue(h, "Thuc_hanh")?.ToString})
+                view.FocusedRowHandle = h
+                frm.btnMnXoaMon.PerformClick()
+            End Using
+            Assert.Equal(5, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Copying a class's year plan to the ticked classes of its level, intake and specialisation.
     <Fact>
     Public Sub KeHoachNam_SaoChepTheoLop_CopiesAClassesWeeksToTheTickedClasses()

@@ -43,10 +43,10 @@ Namespace ESS.Bussines
             Return mList.FindIndex(Function(k) k.ID_mon = ID_mon AndAlso k.ID_lop = ID_lop)
         End Function
 
-        ' The curriculum subjects of the class (its ID_dt), with the term they belong to.
+        ' The curriculum subjects of the class (its ID_dt), with the term they belong to; the curriculum sets no group count (So_top).
         Public Function ChuongtrinhDaotaoLop(ID_lop As Integer) As DataTable
             Return Q("SELECT ct.ID_mon, m.Ky_hieu, m.Ten_mon, ct.Ky_thu, ct.So_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Bai_tap, ct.Bai_tap_lon, ct.Thuc_tap, ct.Tu_chon, ct.Tu_hoc, " &
-                     "ct.Thao_luan, ct.Thi_nghiem, ct.Tich_hop, ct.Kiem_tra, ct.STT_mon, m.ID_bm FROM STU_Lop l JOIN PLAN_ChuongTrinhDaoTaoChiTiet ct ON ct.ID_dt = l.ID_dt " &
+                     "ct.Thao_luan, ct.Thi_nghiem, ct.Tich_hop, ct.Kiem_tra, ct.STT_mon, m.ID_bm, CAST(NULL AS INT) AS So_top FROM STU_Lop l JOIN PLAN_ChuongTrinhDaoTaoChiTiet ct ON ct.ID_dt = l.ID_dt " &
                      "JOIN dmMonHoc m ON m.ID_mon = ct.ID_mon WHERE l.ID_lop = @l ORDER BY ct.Ky_thu, ct.STT_mon, m.Ten_mon", P("@l", ID_lop))
         End Function
 
