@@ -392,6 +392,51 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' The focused plan's periods and class counts typed in, then its credits and periods taken back from the class's
+    ' curriculum.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_UpdatesAPlansFigures_AndTakesThemBackFromTheCurriculum()
+        Const namHoc As String = "2042-2043"
+        NewTermPlan(namHoc)
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (NULL)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'CS-M1', N'Môn cập nhật số')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 30, 15, 3)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'CS-LOP1', " & idDt & ", 42, 0)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 1, 1, 1)")
+        Dim figures = "SELECT CONCAT(Ly_thuyet, ',', Thuc_hanh, ',', So_lop_LT, ',', So_top, ',', So_hoc_trinh) FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), value = 10
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If d.Controls.OfType(Of TextBox)().Any() Then
+                                                 value += 1
+                                                 d.Controls.OfType(Of TextBox)().First().Text = value.ToString
+                                             End If
+                                             If d.AcceptButton IsNot Nothing Then d.AcceptButton.PerformClick()
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu")) = "CS-M1")
+                For Each bar In {frm.btnCapNhapSoLyThuyet, frm.btnCapNhapSoThucHanh, frm.btnCapNhapSoLopLT, frm.btnCapNhapSoLopTH}
+                    bar.PerformClick()
+                Next
+                Assert.Equal("11,12,13,14,1", Connect.ExecuteScalar(figures))
+                For Each bar In {frm.btnCapNhatSoTc, frm.btnCapNhatSoTietLyThuyetTheoCtdt, frm.btnCapNhatSoTietThucHanhTheoCtdt}
+                    bar.PerformClick()
+                Next
+            End Using
+            Console.WriteLine(String.Join("|", seen))
+            Assert.Equal("30,15,13,14,3", Connect.ExecuteScalar(figures))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Copying a class's year plan to the ticked classes of its level, intake and specialisation.
     <Fact>
     Public Sub KeHoachNam_SaoChepTheoLop_CopiesAClassesWeeksToTheTickedClasses()
