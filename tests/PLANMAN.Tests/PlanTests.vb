@@ -425,7 +425,7 @@ Public Class PlanTests
                     bar.PerformClick()
                 Next
             End Using
-            Console.WriteLine(String.Join("|", seen))
+            Assert.Equal(12, seen.Count)
             Assert.Equal("30,15,13,14,3", Connect.ExecuteScalar(figures))
         Finally
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
