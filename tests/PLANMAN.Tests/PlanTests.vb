@@ -437,6 +437,54 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' The focused class's weekly periods of a subject copied to the other class ticked among those planning it; then the
+    ' ticked plans locked and unlocked.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_CopiesASubjectsWeeksToAnotherClass_AndLocksAndUnlocksPlans()
+        Const namHoc As String = "2040-2041"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SC-M1', N'Môn sao chép tiến độ')")
+        Dim lops = {"SC-LOP1", "SC-LOP2"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'" & t & "', 40, 0)")).ToArray()
+        Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & kms(0) & ", " & plan(2) & ", 6)")
+        Dim tick = Sub(d As Form, lop As Integer)
+                       Dim p = CType(d, lorlaVia_LuaChonLopMonHanhChinh)
+                       For Each r As DataRowView In CType(p.grvDanhSach.DataSource, DataView)
+                           r("Chon") = lop = 0 OrElse CInt(r("ID_lop")) = lop
+                       Next
+                       p.btnLuu.PerformClick()
+                   End Sub
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), lopChon = lops(1)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is lorlaVia_LuaChonLopMonHanhChinh Then
+                                                 tick(d, lopChon)
+                                             ElseIf d.AcceptButton IsNot Nothing Then
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = kms(0))
+                frm.btnSaoChepKeHoachMon.PerformClick()
+                Assert.Equal(6, CInt(Connect.ExecuteScalar("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & kms(1) & " AND ID_kh_tuan = " & plan(2))))
+                lopChon = 0
+                For Each x In {Tuple.Create(frm.btnKhoa, 2), Tuple.Create(frm.btnMoKhoa, 0)}
+                    x.Item1.PerformClick()
+                    Assert.Equal(x.Item2, CInt(Connect.ExecuteScalar("SELECT SUM(CAST(Lock AS INT)) FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)))
+                Next
+            End Using
+            Assert.Equal(12, seen.Count)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Copying a class's year plan to the ticked classes of its level, intake and specialisation.
     <Fact>
     Public Sub KeHoachNam_SaoChepTheoLop_CopiesAClassesWeeksToTheTickedClasses()
