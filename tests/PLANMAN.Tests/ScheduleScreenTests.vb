@@ -1,0 +1,74 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Planning and timetable screens of the menu: copying a year, extra-curricular calendars, room assignment, placements.
+<Collection("Program")>
+Public Class ScheduleScreenTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' The old cohort's class of term 1 of year y is matched to the next cohort's class of the same curriculum term one year
+    ' later; the whole copy gives the new class the subject plan (with its weekly detail) and the credit class with its sessions.
+    <Fact>
+    Public Sub SaoChepAllNamCuSangNamMoi_CopiesThePlanAndTheCreditClassToTheNextCohort()
+        Dim y = Date.Today.Year + 3
+        Dim nhFrom = y & "-" & (y + 1), nhTo = (y + 1) & "-" & (y + 2)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SC-M1', N'Môn sao chép')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (Ghi_chu) VALUES (N'CTĐT sao chép')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 3, 3)")
+        Dim lop = Function(ten As String, k As Integer) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, Khoa_hoc, Nien_khoa, ID_dt, Ra_truong) VALUES (N'" & ten & "', 9901, 9901, " & k & ", N'" & k & "-" & (k + 4) & "', " & idDt & ", 0)")
+        Dim lopFrom = lop("SC-LOP-A", y - 1), lopTo = lop("SC-LOP-B", y)
+        Dim khFrom = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & nhFrom & "')")
+        Dim khTo = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & nhTo & "')")
+        Dim wFrom = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & khFrom & ", 1, '" & y & "-09-04', '" & y & "-09-10')")
+        Dim wTo = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & khTo & ", 1, '" & (y + 1) & "-09-03', '" & (y + 1) & "-09-09')")
+        Dim khMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, So_hoc_trinh) VALUES (" & lopFrom & ", " & idMon & ", 1, N'" & nhFrom & "', 45, 3)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachMonChiTiet (ID_kh_tuan, ID_kh_mon, So_tiet_ly_thuyet) VALUES (" & wFrom & ", " & khMon & ", 5)")
+        Dim dot = Function(nh As String) NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & nh & "', 1, '" & nh.Substring(0, 4) & "-09-01', '" & nh.Substring(0, 4) & "-12-31')")
+        Dim kyFrom = dot(nhFrom), kyTo = dot(nhTo)
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, Ky_hieu_lop_tc, ID_mon, So_tin_chi, He_so) VALUES (" & kyFrom & ", N'SCM1', " & idMon & ", 3, 1)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, So_sv_max, Huy_lop) VALUES (" & monTc & ", N'SCM1_A', N'" & lopFrom & "', 60, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 3, 1, 3, 1, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmSaoChepAllNamCuSangNamMoi()
+                frm.Show()
+                frm.cmbHoc_ky_from.SelectedValue = 1
+                frm.cmbHoc_ky_to.SelectedValue = 1
+                frm.cmbNam_hoc_from.SelectedValue = y
+                frm.cmbNam_hoc_to.SelectedValue = y + 1
+                frm.cmbDotFrom.SelectedValue = kyFrom
+                frm.cmbDotTo.SelectedValue = kyTo
+                frm.btnKhopDanhSach.PerformClick()
+                Dim view = frm.grvDanhSach
+                Assert.Equal(1, view.RowCount)
+                Assert.Equal({"SC-LOP-A", "SC-LOP-B"}, {view.GetRowCellValue(0, "Ten_lop_from"), view.GetRowCellValue(0, "Ten_lop_to")})
+                frm.ckAll.Checked = True
+                frm.btnImport.PerformClick()
+                Assert.Equal({True, True, True}, {view.GetRowCellValue(0, "isKeHoachMonOK"), view.GetRowCellValue(0, "isLopTinChiOK"), view.GetRowCellValue(0, "isTKBOK")})
+            End Using
+            Assert.Empty(seen)
+            Dim khTo1 = Connect.SelectTable("SELECT m.Ly_thuyet, d.ID_kh_tuan FROM PLAN_KeHoachMon m JOIN PLAN_KeHoachMonChiTiet d ON d.ID_kh_mon = m.ID_kh_mon WHERE m.ID_lop = " & lopTo & " AND m.Hoc_ky = 1 AND m.Nam_hoc = N'" & nhTo & "'")
+            Assert.Equal({45, wTo}, {CInt(khTo1.Rows(0)(0)), CInt(khTo1.Rows(0)(1))})
+            Dim tc = Connect.SelectTable("SELECT l.Ten_lop_hp, s.Tu_ngay FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & kyTo & " AND l.ID_lops = N'" & lopTo & "'")
+            Assert.Equal("SCM1_SC-LOP-B", tc.Rows(0)(0))
+            Assert.Equal(New Date(y + 1, 9, 3), CDate(tc.Rows(0)(1)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & "))")
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky IN (" & kyFrom & ", " & kyTo & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh IN (" & khFrom & ", " & khTo & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh IN (" & khFrom & ", " & khTo & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & lopFrom & ", " & lopTo & ")")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+        End Try
+    End Sub
+End Class
