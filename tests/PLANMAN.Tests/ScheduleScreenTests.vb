@@ -71,4 +71,52 @@ Public Class ScheduleScreenTests
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
         End Try
     End Sub
+
+    ' The user drops a lecturer on a credit class of the round: Save makes him the class's subject coordinator.
+    <Fact>
+    Public Sub PhanQuanLyDieuPhoiMon_SavesTheLecturerDroppedOnAClassAsItsCoordinator()
+        Dim y = Date.Today.Year + 2, nh = y & "-" & (y + 1)
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & nh & "', 1, 20)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & nh & "', 1, '" & y & "-09-01', '" & y & "-12-31')")
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn điều phối')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'DP-M1', N'Môn điều phối', " & idBm & ")")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, He_so) VALUES (" & ky & ", " & idMon & ", 3, 1)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & monTc & ", N'DP-M1-01', 1, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 2, 0, 3, 1, 10)")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'990101', N'DP-CB1', N'Giảng viên điều phối', " & idBm & ", 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmPhanQuanLyDieuPhoiMon_LopTinChi()
+                frm.Show()
+                frm.cmbHocKy.SelectedValue = 1
+                frm.cmbNamHoc.SelectedValue = y
+                frm.cmbDot.SelectedValue = ky
+                frm.btnReload.PerformClick()
+                Dim view = frm.bgrvDanhSach
+                Assert.Equal({"DP-M1-01"}, Enumerable.Range(0, view.RowCount).Select(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop_tc"))))
+                ' the lecturer list shows the department of the focused class's subject
+                Dim lecturer = CType(frm.grcGiaoVien.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Dim host = frm.grcDanhSach.Controls.OfType(Of DataGridView)().First()
+                Dim cell = host.GetCellDisplayRectangle(host.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index, host.Rows.Count - 1, False)
+                Dim pt = host.PointToScreen(New Point(cell.X + 2, cell.Y + 2))
+                GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach,
+                    {New DragEventArgs(New DataObject(lecturer), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+                Assert.Equal("Giảng viên điều phối", view.GetRowCellValue(0, "Ho_ten_DieuPhoiMon"))
+                frm.btnSave.PerformClick()
+                Assert.Equal("Giảng viên điều phối", view.GetRowCellValue(0, "Ho_ten_DieuPhoiMon"))
+            End Using
+            Assert.Single(seen)
+            Assert.Equal("990101", Connect.ExecuteScalar("SELECT ID_CB_dieuphoimon FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'990101'")
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & nh & "'")
+        End Try
+    End Sub
 End Class

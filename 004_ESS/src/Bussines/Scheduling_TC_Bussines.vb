@@ -99,9 +99,10 @@ Namespace ESS.Bussines
                 "sl.ID_he, he.Ten_he, sl.Khoa_hoc, sl.ID_khoa, kh.Ten_khoa, cn.ID_nganh, ng.Ten_nganh, sl.ID_chuyen_nganh, cn.Chuyen_nganh, dm.ID_bm AS ID_BM, bm.Bo_mon, bm.ID_khoa AS ID_khoa_quan_ly, " &
                 "l.STT_lop AS idx_lop, m.So_tin_chi AS So_hoc_trinh, m.Ly_thuyet, m.Thuc_hanh, m.Bai_tap, m.Bai_tap_lon, ISNULL(m.Ly_thuyet,0) + ISNULL(m.Thuc_hanh,0) + ISNULL(m.Bai_tap,0) + ISNULL(m.Bai_tap_lon,0) AS Tong_tiet, " &
                 "m.Ky_hieu_lop_tc, l.Ten_lop_hp AS Ten_lop_tc, gv.Ho_ten AS Giao_vien, l.ID_cb2 AS ID_CB2, gv2.Ho_ten AS Giao_vien2, l.ID_cb3 AS ID_CB3, gv3.Ho_ten AS Giao_vien3, " &
-                "p.So_phong AS Phong_hoc, p.So_phong AS Ten_phong, CAST(0 AS BIT) AS Chon, CONCAT(CONVERT(NVARCHAR(10), s.Tu_ngay, 103), ' - ', CONVERT(NVARCHAR(10), s.Den_ngay, 103)) AS Thoi_gian, CONCAT(s.Tu_tuan, ' - ', s.Den_tuan) AS Giai_doan " &
+                "p.So_phong AS Phong_hoc, p.So_phong AS Ten_phong, CAST(0 AS BIT) AS Chon, CONCAT(CONVERT(NVARCHAR(10), s.Tu_ngay, 103), ' - ', CONVERT(NVARCHAR(10), s.Den_ngay, 103)) AS Thoi_gian, CONCAT(s.Tu_tuan, ' - ', s.Den_tuan) AS Giai_doan, " &
+                "l.ID_dts, l.ID_CB_dieuphoimon AS ID_CB_DieuPhoiMon, dp.Ho_ten AS Ho_ten_DieuPhoiMon, CAST(0 AS BIT) AS Changed " &
                 "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
-                "LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb LEFT JOIN PLAN_GiaoVien gv2 ON gv2.ID_cb = l.ID_cb2 LEFT JOIN PLAN_GiaoVien gv3 ON gv3.ID_cb = l.ID_cb3 " &
+                "LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb LEFT JOIN PLAN_GiaoVien gv2 ON gv2.ID_cb = l.ID_cb2 LEFT JOIN PLAN_GiaoVien gv3 ON gv3.ID_cb = l.ID_cb3 LEFT JOIN PLAN_GiaoVien dp ON dp.ID_cb = l.ID_CB_dieuphoimon " &
                 "LEFT JOIN dmBoMon bm ON bm.ID_bm = dm.ID_bm LEFT JOIN STU_Lop sl ON sl.ID_lop = (SELECT MIN(pv.ID_lop) FROM PLAN_PhamViDangKyLop_TC pv WHERE pv.ID_lop_tc = l.ID_lop_tc) " &
                 "LEFT JOIN dmHe he ON he.ID_he = sl.ID_he LEFT JOIN dmKhoa kh ON kh.ID_khoa = sl.ID_khoa LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = sl.ID_chuyen_nganh LEFT JOIN dmNganh ng ON ng.ID_nganh = cn.ID_nganh " &
                 "WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop, s.ID",
