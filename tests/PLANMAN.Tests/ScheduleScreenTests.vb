@@ -97,11 +97,7 @@ Public Class ScheduleScreenTests
                 Assert.Equal({"DP-M1-01"}, Enumerable.Range(0, view.RowCount).Select(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop_tc"))))
                 ' the lecturer list shows the department of the focused class's subject
                 Dim lecturer = CType(frm.grcGiaoVien.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
-                Dim host = frm.grcDanhSach.Controls.OfType(Of DataGridView)().First()
-                Dim cell = host.GetCellDisplayRectangle(host.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index, host.Rows.Count - 1, False)
-                Dim pt = host.PointToScreen(New Point(cell.X + 2, cell.Y + 2))
-                GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach,
-                    {New DragEventArgs(New DataObject(lecturer), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+                Drop(frm.grcDanhSach, lecturer, CellPoint(frm.grcDanhSach, view.Columns("Ten_lop_tc")))
                 Assert.Equal("Giảng viên điều phối", view.GetRowCellValue(0, "Ho_ten_DieuPhoiMon"))
                 frm.btnSave.PerformClick()
                 Assert.Equal("Giảng viên điều phối", view.GetRowCellValue(0, "Ho_ten_DieuPhoiMon"))
@@ -117,6 +113,48 @@ Public Class ScheduleScreenTests
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
             Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & nh & "'")
+        End Try
+    End Sub
+
+    ' The grid of a screen as the user sees it, and the screen point of a cell of its last shown row.
+    Private Shared Function CellPoint(grid As Control, column As DevExpress.XtraGrid.Columns.GridColumn) As Point
+        Dim host = grid.Controls.OfType(Of DataGridView)().First()
+        Dim col = host.Columns(column.Name)
+        host.FirstDisplayedScrollingColumnIndex = col.Index
+        Dim cell = host.GetCellDisplayRectangle(col.Index, host.Rows.Count - 1, False)
+        Return host.PointToScreen(New Point(cell.X + 2, cell.Y + 2))
+    End Function
+
+    Private Shared Sub Drop(grid As Control, row As DataRow, pt As Point)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid,
+            {New DragEventArgs(New DataObject(row), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+    End Sub
+
+    ' A room dropped on a curriculum is kept as its preferred room; Delete on the room cell takes it back.
+    <Fact>
+    Public Sub GanPhongCTDT_GivesACurriculumTheDroppedRoom_AndDeleteTakesItBack()
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (Khoa_hoc, Ghi_chu) VALUES (-99, N'CTĐT gán phòng')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'GP-201', 35)")
+        Dim rooms = Function() Connect.SelectTable("SELECT ID_phong FROM PLAN_ChuongTrinhDaoTao_PhongHocUT WHERE ID_dt = " & idDt).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToList()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmGanPhongCTDT()
+                frm.Show()
+                Dim room = CType(frm.grcPhongHoc.DataSource, DataTable).Select("ID_phong = " & idPhong)(0)
+                frm.grvHocPhan.ActiveFilterString = "[ID_dt] = " & idDt
+                Drop(frm.grcHocPhan, room, CellPoint(frm.grcHocPhan, frm.grvHocPhan.Columns("So_phong")))
+                Assert.Equal({idPhong}, rooms())
+                frm.grvHocPhan.ActiveFilterString = "[ID_dt] = " & idDt
+                Dim view = frm.grvHocPhan
+                Assert.Equal("GP-201", view.GetRowCellValue(view.FocusedRowHandle, "So_phong"))
+                view.FocusedColumn = view.Columns("So_phong")
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcHocPhan.Controls.OfType(Of DataGridView)().First(), {New KeyEventArgs(Keys.Delete)})
+                Assert.Empty(rooms())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao_PhongHocUT WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
         End Try
     End Sub
 End Class
