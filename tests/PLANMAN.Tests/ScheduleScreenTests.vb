@@ -157,4 +157,67 @@ Public Class ScheduleScreenTests
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
         End Try
     End Sub
+
+    ' An extra-curricular calendar screen of a lecturer or a room (the one chosen in who): it shows the owner's event of week 2
+    ' by day and period, adds a note on the selected cell of week 1 and deletes the shown event by one of its periods.
+    Private Shared Sub ShowsAddsAndDeletesOwnEvents(frm As Form, fg As C1.Win.C1FlexGrid.C1FlexGrid, hk As ComboBox, nh As ComboBox, who As ComboBox, id As Object,
+                                                    add As ToolStripButton, del As ToolStripButton, table As String, col As String)
+        Dim ids = TimetableGridTests.MakePlan()
+        Dim key = If(TypeOf id Is String, "N'" & CStr(id) & "'", CStr(id)), owner = table & " WHERE " & col & " = " & key
+        Connect.Execute("INSERT INTO " & table & " (" & col & ", ID_kh, Tuan_thu, Ngay, Tu_tiet, Den_tiet, Noi_dung) VALUES (" & key & ", " & ids(0) & ", 2, '2091-09-12', 2, 3, N'Họp bộ môn')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm
+                frm.Show()
+                hk.SelectedIndex = 0
+                nh.SelectedValue = ids(0)
+                who.SelectedValue = id
+                Dim rowOf = Function(thu As Integer, tiet As Integer) Enumerable.Range(4, fg.Rows.Count - 4).First(Function(r) CInt(fg(r, "Thu")) = thu AndAlso CInt(fg(r, "Tiet")) = tiet)
+                Dim w1 = fg.Cols.IndexOf("T." & ids(1)), w2 = fg.Cols.IndexOf("T." & ids(2))
+                Assert.Equal(CObj("Họp bộ môn"), fg(rowOf(4, 3), w2))
+                Assert.Equal(DBNull.Value, fg(rowOf(4, 5), w2))
+                fg.Select(rowOf(2, 1), w1)
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  If Not TypeOf f Is frmNote Then Return False
+                                                                  CType(f, frmNote).Note = "Trực" : CType(f, frmNote).btnDongY.PerformClick()
+                                                                  Return True
+                                                              End Function)
+                    add.PerformClick()
+                End Using
+                Assert.Equal(CObj("Trực"), fg(rowOf(2, 3), w1))
+                fg.Select(rowOf(4, 4), w2)
+                Using answer As New Dialogs("Yes")
+                    del.PerformClick()
+                End Using
+                Assert.Equal(DBNull.Value, fg(rowOf(4, 3), w2))
+            End Using
+            Assert.Equal({"Trực"}, Connect.SelectTable("SELECT Noi_dung FROM " & owner).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+            Assert.Equal(New Date(2091, 9, 3), CDate(Connect.ExecuteScalar("SELECT Ngay FROM " & owner)))
+        Finally
+            Connect.Execute("DELETE FROM " & owner)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LichNgoaiKhoaGiaoVien_ShowsAddsAndDeletesTheLecturersEvents()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'NK-CB1', N'NK-CB1', N'Giảng viên ngoại khoá', 1)")
+        Try
+            Dim frm As New frmLichNgoaiKhoaGiaoVien()
+            ShowsAddsAndDeletesOwnEvents(frm, frm.fg, frm.cmbHoc_ky, frm.cmbNam_hoc, frm.cmbID_cb, "NK-CB1", frm.cmdKeHoach, frm.cmdDelete, "PLAN_SuKienKhacGiaoVienTinChi_TC", "ID_cb")
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'NK-CB1'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LichNgoaiKhoaPhong_ShowsAddsAndDeletesTheRoomsEvents()
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'NK-301', 40)")
+        Try
+            Dim frm As New frmLichNgoaiKhoaPhong()
+            ShowsAddsAndDeletesOwnEvents(frm, frm.fg, frm.cmbHoc_ky, frm.cmbNam_hoc, frm.cmbID_phong, idPhong, frm.cmdKeHoach, frm.cmdDelete, "PLAN_SuKienKhacPhongTinChi_TC", "ID_phong")
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+        End Try
+    End Sub
 End Class
