@@ -72,11 +72,11 @@ Public Class frmLapKeHoachThucTapLamSangList
             Dim nhom As Integer = CInt(fg(r1.TopRow, "Nhom"))
             Dim Thu As Integer = 0
 
-            ' A week column name "T.<id>" splits into two parts and the id is taken. Any other
+            ' A week column is named "T.<id>"; its week number (header row 2) is taken. Any other
             ' column leaves Thu at 0.
             Dim arr() As String = Split(fg.Cols(r1.LeftCol).Name, ".")
             If arr.Length >= 2 Then
-                Thu = CInt(arr(1))
+                Thu = CInt(fg(2, r1.LeftCol))
             End If
             frm.ShowDialog(mHoc_ky, mNam_hoc, mkhLS, ID_bm, Thu, nhom, cmbCa_hoc.SelectedIndex)
             If frm.OK Then

@@ -220,4 +220,50 @@ Public Class ScheduleScreenTests
             Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
         End Try
     End Sub
+
+    ' A department with a subject of practice weeks but no placement yet has its row; the user places the class from the
+    ' chosen week through the placement dialog, and Save keeps the placement.
+    <Fact>
+    Public Sub LapKeHoachThucTapLamSang_PlacesAClassOfTheDepartmentFromTheChosenWeek()
+        Const namHoc As String = "2071-2072"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn xếp lâm sàng')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'XL-LOP1', 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XL-M1', N'Môn xếp lâm sàng', " & idBm & ")")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_tap) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmLapKeHoachThucTapLamSangOpen Then
+                                                           d.Controls.OfType(Of ComboBox)().First().SelectedValue = "1;" & namHoc
+                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Mở").PerformClick()
+                                                       ElseIf TypeOf d Is frmLapKeHoachThucTapLamSangXepLop Then
+                                                           Dim g = CType(d, frmLapKeHoachThucTapLamSangXepLop).grdViewMonLamSang
+                                                           g.CurrentCell = g.Rows(0).Cells(0)
+                                                           CType(d, frmLapKeHoachThucTapLamSangXepLop).cmdSave.PerformClick()
+                                                       End If
+                                                   End Sub), frm As New frmLapKeHoachThucTapLamSangList()
+                frm.Show()
+                frm.cmdOpen.PerformClick()
+                Dim fg = frm.fg
+                Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Bo_mon")) = "Bộ môn xếp lâm sàng")
+                fg.Select(r, fg.Cols.IndexOf("T." & plan(2)))
+                frm.cmdKeHoach.PerformClick()
+                Assert.Equal("XL-LOP1", Convert.ToString(fg(r, "T." & plan(2))))
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Contains("Đã lưu xong kế hoạch lâm sàng", seen.Last())
+            Dim ls = Connect.SelectTable("SELECT ID_bm, Nhom, Tu_tuan, Den_tuan FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)
+            Assert.Equal({idBm, 1, 2, 2}, ls.Rows(0).ItemArray.Select(Function(v) CInt(v)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class

@@ -137,10 +137,20 @@ Namespace ESS.Bussines
             For Each w As DataRow In weeks.Rows
                 If Not dt.Columns.Contains("T." & w("ID_kh_tuan").ToString) Then dt.Columns.Add("T." & w("ID_kh_tuan").ToString, GetType(String))
             Next
-            Dim ls As DataTable = Q("SELECT ls.ID_bm, bm.Bo_mon, ls.Nhom, ls.Tu_tuan, ls.Den_tuan, l.Ten_lop FROM PLAN_KeHoachLamSang ls JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = ls.ID_kh_mon " &
+            ' Each department with practice weeks in the term's subject plans has its first group's row, placed or not.
+            For Each r As DataRow In Q("SELECT DISTINCT dm.ID_bm, bm.Bo_mon FROM PLAN_KeHoachMon km JOIN dmMonHoc dm ON dm.ID_mon = km.ID_mon JOIN dmBoMon bm ON bm.ID_bm = dm.ID_bm " &
+                                       "WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh AND ISNULL(km.Thuc_tap,0) > 0 ORDER BY bm.Bo_mon", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, ""))).Rows
+                dt.Rows.Add(Str(r("Bo_mon")), 1, N(r("ID_bm")))
+            Next
+            Dim ls As DataTable = Q("SELECT ls.ID_kh_ls, ls.ID_bm, bm.Bo_mon, ls.Nhom, ls.Tu_tuan, ls.Den_tuan, l.Ten_lop FROM PLAN_KeHoachLamSang ls JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = ls.ID_kh_mon " &
                 "JOIN STU_Lop l ON l.ID_lop = km.ID_lop LEFT JOIN dmBoMon bm ON bm.ID_bm = ls.ID_bm WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh AND (@ca < 0 OR ls.Ca_hoc = @ca) ORDER BY bm.Bo_mon, ls.Nhom",
                 P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@ca", mCa_hoc))
+            ' The placements made and deleted since the last save show as they will be saved.
+            For Each k In mAdd.Where(Function(x) mCa_hoc < 0 OrElse x.Ca_hoc = mCa_hoc)
+                ls.Rows.Add(0, k.ID_bm, DBNull.Value, k.Nhom, k.Tu_tuan, k.Den_tuan, k.Ten_lop)
+            Next
             For Each r As DataRow In ls.Rows
+                If mDel.Contains(N(r("ID_kh_ls"))) Then Continue For
                 Dim row As DataRow = dt.Select("ID_bm = " & N(r("ID_bm")) & " AND Nhom = " & N(r("Nhom"))).FirstOrDefault
                 If row Is Nothing Then row = dt.Rows.Add(Str(r("Bo_mon")), N(r("Nhom")), N(r("ID_bm")))
                 For Each w As DataRow In weeks.Rows
