@@ -266,4 +266,49 @@ Public Class ScheduleScreenTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' The year plan's prints by specialisation and for the whole school show the ticked class with its week symbol.
+    <Fact>
+    Public Sub LapKeHoachNam_PrintsThePlanBySpecialisationAndForTheWholeSchool()
+        Const namHoc As String = "2069-2070"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'¤', N'Ôn thi thử')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'KHN', N'Hệ in kế hoạch')")
+        Dim idNganh = NewId("INSERT INTO dmNganh (Ma_nganh, Ma_kh, Ten_nganh) VALUES (N'KHN-N', N'KHN-MK', N'Ngành in kế hoạch')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (ID_nganh, Chuyen_nganh) VALUES (" & idNganh & ", N'Chuyên ngành in')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'KHN-IN1', " & idHe & ", " & idCn & ", 69, N'2068-2072', 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmKeHoachNamOpen_New Then
+                                                           CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
+                                                           CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                Dim view = frm.grvDanhSach
+                view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KHN-IN1"), "Chon", True)
+                ' by specialisation: a row per group of majors (their codes); for the whole school: a row per class
+                For Each item In {Tuple.Create(frm.btnInKeHoachTheoNganh, "KHN-MK"), Tuple.Create(frm.btnInKeHoachToanTruong, "KHN-IN1")}
+                    item.Item1.PerformClick()
+                    Dim texts = PlanTests.PreviewTexts()
+                    Assert.Contains(item.Item2, texts)
+                    Assert.Contains("¤", texts)
+                Next
+            End Using
+            Assert.Single(seen)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmNganh WHERE ID_nganh = " & idNganh)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
