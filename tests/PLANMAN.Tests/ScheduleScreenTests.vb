@@ -311,4 +311,36 @@ Public Class ScheduleScreenTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' A new year plan: its weeks from the first Monday given, and its two terms split at the week chosen.
+    <Fact>
+    Public Sub LapKeHoachNam_CreatesAYearPlanWithItsWeeksAndTerms()
+        Const namHoc As String = "2067-2068"
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is frmLapKeHoachNamCreate Then Return
+                                                       d.Controls.OfType(Of TextBox)().First().Text = namHoc
+                                                       d.Controls.OfType(Of DateTimePicker)().First().Value = New Date(2067, 9, 5)
+                                                       Dim nums = d.Controls.OfType(Of NumericUpDown)().ToList()
+                                                       nums(0).Value = 4
+                                                       nums(1).Value = 2
+                                                       d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Tạo").PerformClick()
+                                                   End Sub)
+                frm.Show()
+                frm.btnTaoMoi.PerformClick()
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Contains("Kế hoạch đã được tạo", seen(1))
+            Dim weeks = Connect.SelectTable("SELECT t.Tuan_thu, t.Tu_ngay, t.Den_ngay FROM PLAN_KeHoachTuan t JOIN PLAN_KeHoachNam n ON n.ID_kh = t.ID_kh WHERE n.Nam_hoc = N'" & namHoc & "' ORDER BY t.Tuan_thu")
+            Assert.Equal({1, 2, 3, 4}, weeks.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+            Assert.Equal({New Date(2067, 9, 26), New Date(2067, 10, 2)}, {CDate(weeks.Rows(3)(1)), CDate(weeks.Rows(3)(2))})
+            Dim terms = Connect.SelectTable("SELECT Hoc_ky, Tu_tuan, Den_tuan FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & namHoc & "' ORDER BY Hoc_ky")
+            Assert.Equal({1, 1, 2, 2, 3, 4}, terms.Rows.Cast(Of DataRow)().SelectMany(Function(r) r.ItemArray.Select(Function(v) CInt(v))))
+        Finally
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
