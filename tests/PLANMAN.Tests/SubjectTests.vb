@@ -143,4 +143,36 @@ Public Class SubjectTests
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
+
+    ' Each shift button gives the ticked class that shift (the clear button none); the unticked class keeps its own.
+    <Fact>
+    Public Sub PhanBoCaHoc_GivesTheTickedClassTheChosenShiftOrClearsIt()
+        Dim id = Function(sql As String) CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+        Dim idHe = id("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ ca chọn')")
+        Dim idCn = id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN ca chọn')")
+        Dim idCs = id("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'CC-CS', N'Cơ sở ca chọn')")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (0, N'Sáng')")
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_co_so_dt, Khoa_hoc, Ca_hoc, Ra_truong) VALUES (N'CC-A', " & idHe & ", " & idCn & ", " & idCs & ", 51, 0, 0), (N'CC-B', " & idHe & ", " & idCn & ", " & idCs & ", 51, 0, 0)")
+        Dim ca = Function(lop As String) CInt(Connect.ExecuteScalar("SELECT Ca_hoc FROM STU_Lop WHERE Ten_lop = N'" & lop & "'"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmPhanBoCaHoc()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.SetRowCellValue(Enumerable.Range(0, view.DataRowCount).Single(Function(h) CStr(view.GetRowCellValue(h, "Ten_lop")) = "CC-B"), "Chon", True)
+                For Each b In {Tuple.Create(frm.btnPhanCaChieu, 1), Tuple.Create(frm.btnPhanCaToi, 2), Tuple.Create(frm.btnPhanCaSang, 0), Tuple.Create(frm.btnXoaCa, -1)}
+                    b.Item1.PerformClick()
+                    Assert.Equal({0, b.Item2}, {ca("CC-A"), ca("CC-B")})
+                Next
+            End Using
+            Assert.Equal(4, seen.Count)
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE Ten_lop IN (N'CC-A', N'CC-B')")
+            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca = 0")
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class
