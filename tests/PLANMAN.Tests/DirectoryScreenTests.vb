@@ -1,0 +1,239 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Catalogue screens of periods, exam slots and rooms: grid row buttons open item dialogs that save.
+<Collection("Program")>
+Public Class DirectoryScreenTests
+    Private Shared ReadOnly Year As Integer = Date.Today.Year + 4
+
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    Private Shared Function RowOf(view As DevExpress.XtraGrid.Views.Grid.GridView, field As String, value As Object) As Integer
+        Return Enumerable.Range(0, view.RowCount).First(Function(h) Equals(view.GetRowCellValue(h, field), value))
+    End Function
+
+    ''' <summary>Runs press; the n-th modal form of the program that opens is handed to steps(n) on a turn of the
+    ''' message loop of its own (so a step may open the next one) and closed after it; other dialogs (message
+    ''' boxes) are recorded in the list returned and answered through the button named answer (or closed).</summary>
+    Private Shared Function Steps(press As Action, answer As String, ParamArray handlers() As Action(Of Form)) As List(Of String)
+        Dim seen As New List(Of String), taken As New List(Of Form)
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not taken.Contains(x)).ToList()
+                                           If f.GetType().Assembly Is GetType(lorlaVia_Main).Assembly AndAlso taken.Count < handlers.Length Then
+                                               Dim handler = handlers(taken.Count)
+                                               taken.Add(f)
+                                               f.BeginInvoke(Sub()
+                                                                 handler(f)
+                                                                 If Not f.IsDisposed Then f.Close()
+                                                             End Sub)
+                                           Else
+                                               seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                               Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
+                                               If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            press()
+        End Using
+        ' the program leaves its closed dialogs undisposed; their message boxes would lay them out once their fonts are finalized
+        taken.ForEach(Sub(f) f.Dispose())
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub DanhMucGioThi_AddsEditsAndDeletesAnExamSlot_WithItsLength()
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (94, N'Ca thi thử')" & vbCrLf &
+                        "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (80, 94, N'6 giờ 00')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioThi()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = RowOf(view, "Tiet", 81)
+                Dim seen = Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn6), "",
+                    Sub(d As lorlaVia_DanhMucGioThi_Item)
+                        d.nrTiet.Value = 83
+                        d.luCa.EditValue = 94
+                        d.nrThu_tu_ca.Value = 2
+                        d.dtpTuGio.Value = Date.Today.AddHours(7).AddMinutes(5)
+                        d.dtpDenGio.Value = Date.Today.AddHours(7).AddMinutes(50)
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Contains(seen, Function(s) s.Contains("Thành công"))
+                Assert.Equal("7 giờ 05", Connect.ExecuteScalar("SELECT Gio_bat_dau FROM dmGioThi WHERE Tiet = 82 AND Ca = 94"))
+                view.FocusedRowHandle = RowOf(view, "Tiet", 83)
+                Assert.Equal("45 phút", view.GetFocusedRowCellValue("Thoi_gian"))
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn7), "",
+                    Sub(d As lorlaVia_DanhMucGioThi_Item)
+                        Assert.Equal(83D, d.nrTiet.Value)
+                        d.nrThu_tu_ca.Value = 3
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Equal(3, CInt(Connect.ExecuteScalar("SELECT Thu_tu_ca FROM dmGioThi WHERE Tiet = 82 AND Ca = 94")))
+                view.FocusedRowHandle = RowOf(view, "Tiet", 83)
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn8), "Yes")
+                Assert.Equal(0, Connect.SelectTable("SELECT ID FROM dmGioThi WHERE Tiet = 82").Rows.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmGioThi WHERE Ca = 94" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 94")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DanhMucGioThi_SetsUpAnExamSlotSymbol()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioThi()
+                frm.Show()
+                Steps(Sub() frm.btnCaiDatKyHieu.PerformClick(), "",
+                    Sub(s As lorlaVia_DanhMucKyHieuGioThi)
+                        s.grvDanhSach.FocusedRowHandle = 0
+                        CatalogueScreenTests.PressCell(s.grvDanhSach, s.grvDanhSach.Columns.First(Function(c) c.ColumnEdit Is s.btnThem))
+                    End Sub,
+                    Sub(d As lorlaVia_DanhMucKyHieuGioThi_Item)
+                        d.nrTuTiet.Value = 2
+                        d.nrDenTiet.Value = 4
+                        d.txtKy_hieu.Text = "KH-T"
+                        d.btnLuu.PerformClick()
+                    End Sub)
+            End Using
+            Dim row = Connect.SelectTable("SELECT Tu_tiet, Den_tiet, So_tiet FROM TCT_KyHieuGioThi WHERE Ky_hieu = N'KH-T'").Rows(0)
+            Assert.Equal({1, 3, 3}, {CInt(row(0)), CInt(row(1)), CInt(row(2))})
+        Finally
+            Connect.Execute("DELETE FROM TCT_KyHieuGioThi WHERE Ky_hieu = N'KH-T'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DanhMucGioHocRangBuoc_AddsALevelsTermPeriodWithPracticeHours_ClearsThemAndDeletesIt()
+        Dim namHoc = Year & "-" & (Year + 1)
+        Dim he = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ ràng buộc')")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (95, N'Ca ràng buộc')" & vbCrLf &
+                        "INSERT INTO dmGioHocRangBuoc (Tiet, Ca, ID_he, Hoc_ky, Nam_hoc) VALUES (70, 95, 0, 2, N'" & namHoc & "')")
+        Dim saved = Function() Connect.SelectTable("SELECT ID, Tiet, Nam_hoc, TimeStartPractice FROM dmGioHocRangBuoc WHERE ID_he = " & he)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioHocRangBuoc()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = RowOf(view, "Tiet", 71)
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn6), "",
+                    Sub(d As lorlaVia_DanhMucGioHocRangBuoc_Item)
+                        d.nrTiet.Value = 73
+                        d.luCa.EditValue = 95
+                        d.luID_he.EditValue = he
+                        d.luHocKy.EditValue = 2
+                        d.luNamHoc.EditValue = Year
+                        d.dtpTuGio.Value = Date.Today.AddHours(7)
+                        d.dtpDenGio.Value = Date.Today.AddHours(8)
+                        d.dtpTuGioKhac.Checked = True
+                        d.dtpTuGioKhac.Value = Date.Today.AddHours(13)
+                        d.dtpDenGioKhac.Checked = True
+                        d.dtpDenGioKhac.Value = Date.Today.AddHours(14)
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Dim row = saved().Rows(0)
+                Assert.Equal({"72", namHoc, "13:00:00"}, {row("Tiet").ToString(), row("Nam_hoc").ToString(), row("TimeStartPractice").ToString()})
+                ' the practice hours show as a row of their own; deleting it clears them only
+                view.FocusedRowHandle = RowOf(view, "Gio_bat_dau", "13 giờ 00")
+                Assert.Equal("Thực hành", view.GetFocusedRowCellValue("Loai_gio"))
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn8), "Yes")
+                Assert.IsType(Of DBNull)(saved().Rows(0)("TimeStartPractice"))
+                view.FocusedRowHandle = RowOf(view, "ID", row("ID"))
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn7), "",
+                    Sub(d As lorlaVia_DanhMucGioHocRangBuoc_Item)
+                        Assert.Equal(he, CInt(d.luID_he.EditValue))
+                        d.nrTiet.Value = 75
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Equal(74, CInt(saved().Rows(0)("Tiet")))
+                view.FocusedRowHandle = RowOf(view, "ID", row("ID"))
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn8), "Yes")
+                Assert.Equal(0, saved().Rows.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmGioHocRangBuoc WHERE Ca = 95" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 95" & vbCrLf &
+                            "DELETE FROM dmHe WHERE ID_he = " & he)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DanhSachDotDangKyDuKien_AddsEditsAndDeletesAPlannedRound()
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (2, N'" & Year & "-" & (Year + 1) & "', 1)")
+        Dim saved = Function() Connect.SelectTable("SELECT Ky_dang_ky_du_kien, Mo_ta_chi_tiet, Chon_dang_ky FROM PLAN_HocKyDangKyDuKien_TC WHERE Ky_dang_ky = " & ky)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhSachDotDangKyDuKien()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = Year
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = 0
+                Dim seen = Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn13), "",
+                    Sub(d As lorlaVia_DanhSachDotDangKyDuKien_Item)
+                        d.luHocKy.EditValue = 2
+                        d.luNamHoc.EditValue = Year
+                        d.luDot.EditValue = ky
+                        d.nrDot.Value = 2
+                        d.txtMo_ta_chi_tiet.Text = "Dự kiến thử"
+                        d.chkChon_dang_ky.Checked = True
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.DoesNotContain(seen, Function(s) s.StartsWith("Erro"))
+                Dim id = CInt(saved().Rows(0)("Ky_dang_ky_du_kien"))
+                Assert.True(CBool(saved().Rows(0)("Chon_dang_ky")))
+                view.FocusedRowHandle = RowOf(view, "Ky_dang_ky_du_kien", id)
+                Assert.Equal(1, CInt(view.GetFocusedRowCellValue("Dot_chinh")))
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn14), "",
+                    Sub(d As lorlaVia_DanhSachDotDangKyDuKien_Item)
+                        Assert.False(d.luDot.Enabled)
+                        d.txtMo_ta_chi_tiet.Text = "Dự kiến sửa"
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Equal("Dự kiến sửa", saved().Rows(0)("Mo_ta_chi_tiet"))
+                view.FocusedRowHandle = RowOf(view, "Ky_dang_ky_du_kien", id)
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn15), "Yes")
+                Assert.Equal(0, saved().Rows.Count)
+                Assert.Equal(0, CInt(view.GetRowCellValue(0, "Ky_dang_ky_du_kien")))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKyDuKien_TC WHERE Ky_dang_ky = " & ky & vbCrLf &
+                            "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HinhThucThi_Phong_SavesTheRoomsChosenExamForm()
+        Dim cs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'HT-CS', N'Cơ sở hình thức')")
+        Dim nha = NewId("INSERT INTO dmToaNha (ID_co_so, Ten_nha) VALUES (" & cs & ", N'Nhà HT')")
+        Dim tang = NewId("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng HT')")
+        Dim hinhThuc = NewId("INSERT INTO dmHinhThucThi (Ten_hinh_thuc) VALUES (N'Thi máy thử')")
+        Dim phong = NewId("INSERT INTO dmPhongHoc (So_phong, ID_co_so, ID_nha, ID_tang) VALUES (N'HT-101', " & cs & ", " & nha & ", " & tang & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_HinhThucThi_Phong(), answer As New Dialogs()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = RowOf(view, "ID_phong", phong)
+                view.FocusedColumn = frm.GridColumn1
+                view.ShowEditor()
+                view.ActiveEditor.EditValue = hinhThuc
+                view.CloseEditor()
+                frm.btnCapNhat.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Thành công"))
+                Assert.Equal(hinhThuc, CInt(Connect.ExecuteScalar("SELECT ID_hinh_thuc FROM dmPhongHoc WHERE ID_phong = " & phong)))
+                frm.btnLoad.PerformClick()
+                Assert.Equal("Thi máy thử", frm.grvDanhSach.GetRowCellValue(RowOf(frm.grvDanhSach, "ID_phong", phong), "Ten_hinh_thuc"))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & phong & vbCrLf & "DELETE FROM dmHinhThucThi WHERE ID_hinh_thuc = " & hinhThuc & vbCrLf &
+                            "DELETE FROM dmTang WHERE ID_tang = " & tang & vbCrLf & "DELETE FROM dmToaNha WHERE ID_nha = " & nha & vbCrLf &
+                            "DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & cs)
+        End Try
+    End Sub
+End Class
