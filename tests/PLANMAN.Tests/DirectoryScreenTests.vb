@@ -236,4 +236,53 @@ Public Class DirectoryScreenTests
                             "DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & cs)
         End Try
     End Sub
+    ' An administrative class's students marked under the planned subjects they registered in (all, or the approved
+    ' ones only), with their credits and the codes of the other subjects they took.
+    <Fact>
+    Public Sub DangKyLopHocPhanTinChiChoNhieu_PrintsTheClassesRegistrations_AndTheApprovedOnes()
+        Const namHoc As String = "2097-2098"
+        Dim he = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'KQ-Hệ')")
+        Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'KQ-CN')")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, Ra_truong) VALUES (N'KQ-Lớp', " & he & ", 1, 2097, " & cn & ", 0)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & namHoc & "', 1)")
+        ' a newer period that the tool bar shows first
+        Dim newer = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'2098-2099', 1)")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990081, N'KQ-A', N'Môn kế hoạch'), (990082, N'KQ-B', N'Môn ngoài')" & vbCrLf &
+                        "INSERT INTO PLAN_KeHoachMon (ID_lop, Hoc_ky, Nam_hoc, ID_mon, So_hoc_trinh) VALUES (" & lop & ", 1, N'" & namHoc & "', 990081, 3)")
+        Dim ltc As New List(Of Integer)
+        For Each m In {"990081, 3", "990082, 2"}
+            Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi) VALUES (" & ky & ", " & m & ")")
+            ltc.Add(NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & montc & ", N'KQ-L')"))
+        Next
+        For i As Integer = 1 To 2
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'KQ-SV" & i & "', N'KQ" & i & "', N'Sinh viên Kq" & i & "')" & vbCrLf &
+                            "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'KQ-SV" & i & "', " & lop & ", 0)")
+        Next
+        ' the first student has the planned subject approved and the other not yet; the second the planned one, not yet approved
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Duyet) VALUES (N'KQ-SV1', " & ltc(0) & ", 0, 1), (N'KQ-SV1', " & ltc(1) & ", 0, 0), (N'KQ-SV2', " & ltc(0) & ", 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DangKyLopHocPhanTinChiChoNhieu(), answer As New Dialogs()
+                frm.Show()
+                frm.EssToolBarTC1.cmbNam_hoc.SelectedItem = namHoc
+                frm.TreeViewLop1.txtTimKiem.Text = "KQ-Lớp"
+                frm.TreeViewLop1.btnSearch.PerformClick()
+                Dim rows = Function(preview As List(Of String)) {"KQ1", "KQ2"}.Select(Function(ma) String.Join(" ", preview.SkipWhile(Function(t) t <> ma).Take(7).Where(Function(t) t <> ""))).ToArray()
+                frm.btnKetQuaDangKyMonHocLopHanhChinh.PerformClick()
+                Dim texts = PlanTests.PreviewTexts()
+                Assert.Contains("KẾT QUẢ ĐĂNG KÝ MÔN HỌC LỚP KQ-LỚP", texts.Select(Function(t) t.ToUpper()))
+                Assert.Contains("Môn kế hoạch", texts)
+                Assert.Equal({"KQ1 Sinh viên Kq1 x KQ-B, 5", "KQ2 Sinh viên Kq2 x 3"}, rows(texts))
+                frm.btnKetQuaDuyetDangKyMonHoc.PerformClick()
+                Assert.Equal({"KQ1 Sinh viên Kq1 x 3", "KQ2 Sinh viên Kq2 0"}, rows(PlanTests.PreviewTexts()))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv LIKE N'KQ-SV%'" & vbCrLf & "DELETE FROM STU_DanhSach WHERE ID_sv LIKE N'KQ-SV%'" & vbCrLf &
+                            "DELETE FROM STU_HoSoSinhVien WHERE ID_sv LIKE N'KQ-SV%'" & vbCrLf & "DELETE FROM PLAN_LopTinChi_TC WHERE Ten_lop_hp = N'KQ-L'" & vbCrLf &
+                            "DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & vbCrLf & "DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & lop & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon IN (990081, 990082)" & vbCrLf & "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky IN (" & ky & ", " & newer & ")" & vbCrLf &
+                            "DELETE FROM STU_Lop WHERE ID_lop = " & lop & vbCrLf & "DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
+        End Try
+    End Sub
 End Class
