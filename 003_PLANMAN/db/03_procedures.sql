@@ -10,7 +10,7 @@ BEGIN
         SELECT @Tu_tuan = Tu_tuan, @Den_tuan = Den_tuan FROM dbo.PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = @Ky_dang_ky
     IF @Tu_tuan IS NULL
         SELECT @Tu_tuan = Tu_tuan, @Den_tuan = Den_tuan FROM dbo.PLAN_KeHoachKy WHERE Hoc_ky = @Hoc_ky AND Nam_hoc = @Nam_hoc
-    SELECT a.ID_kh_tuan, a.ID_kh, a.Tuan_thu, a.Tu_ngay, a.Den_ngay, b.Nam_hoc
+    SELECT a.ID_kh_tuan, a.ID_kh, a.Tuan_thu, a.Tu_ngay, a.Den_ngay, b.Nam_hoc, a.Tuan_thu - ISNULL(@Tu_tuan, 1) + 1 AS Tuan_thu_trong_dot
     FROM dbo.PLAN_KeHoachTuan a JOIN dbo.PLAN_KeHoachNam b ON b.ID_kh = a.ID_kh
     WHERE b.Nam_hoc = @Nam_hoc AND (@Tu_tuan IS NULL OR a.Tuan_thu BETWEEN @Tu_tuan AND @Den_tuan)
     ORDER BY a.Tuan_thu

@@ -226,15 +226,15 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
     End Function
     Public Function GetListGiaoVien(ar() As DataRow) As String
         Try
-            Dim listID As New List(Of Integer)
+            Dim listID As New List(Of String)
             Dim listNames As New List(Of String)
             For i As Integer = 0 To ar.Length - 1
-                If ar(i)("ID_cb") = 0 Then
+                If ar(i)("ID_cb").ToString = "0" Or ar(i)("ID_cb").ToString = "" Then
                     Continue For
                 End If
                 ' First occurrence wins, so names keep the order of the rows. ID_cb 0 is skipped.
-                If Not listID.Contains(CInt(ar(i)("ID_cb"))) Then
-                    listID.Add(CInt(ar(i)("ID_cb")))
+                If Not listID.Contains(ar(i)("ID_cb").ToString) Then
+                    listID.Add(ar(i)("ID_cb").ToString)
                     listNames.Add(ar(i)("Ho_ten"))
                 End If
             Next
@@ -245,14 +245,14 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
     End Function
     Public Function GetListDienThoaiGiaoVien(ar() As DataRow) As String
         Try
-            Dim listID As New List(Of Integer)
+            Dim listID As New List(Of String)
             Dim listNames As New List(Of String)
             For i As Integer = 0 To ar.Length - 1
-                If ar(i)("ID_cb") = 0 Then
+                If ar(i)("ID_cb").ToString = "0" Or ar(i)("ID_cb").ToString = "" Then
                     Continue For
                 End If
-                If Not listID.Contains(CInt(ar(i)("ID_cb"))) Then
-                    listID.Add(CInt(ar(i)("ID_cb")))
+                If Not listID.Contains(ar(i)("ID_cb").ToString) Then
+                    listID.Add(ar(i)("ID_cb").ToString)
                     listNames.Add(ar(i)("SDT"))
                 End If
             Next

@@ -178,7 +178,7 @@ WHERE b.Huy_lop = 0 AND a.Tu_tuan <= {0} AND a.Den_tuan >= {0} AND c.Ky_dang_ky 
                 Exit Sub
             End If
             Dim _sql As String = String.Format("SELECT b.Ky_dang_ky, c.Ky_hieu, c.ten_mon, b.So_tin_chi, d.Ten_lop, f.Si_so, 
-g.Tu_ngay, g.Den_ngay, g.Thu, g.Tiet, hth.Ten_hinh_thuc As Ten_hinh_thuc_hoc, htt.Ten_hinh_thuc As Ten_hinh_thuc_thi, 
+g.Tu_ngay, g.Den_ngay, g.Thu, g.Tiet, g.ID_cb, hth.Ten_hinh_thuc As Ten_hinh_thuc_hoc, htt.Ten_hinh_thuc As Ten_hinh_thuc_thi, 
 gv.Ho_ten, gv.SDT, kl.Ten_khoa AS Ten_khoa_lop, km.Ten_khoa AS Ten_khoa_mon, csdt.Ten_co_so 
 FROM PLAN_LopTinChi_TC a JOIN  
 PLAN_MonTinChi_TC b ON a.ID_mon_tc = b.ID_mon_tc JOIN  
@@ -247,7 +247,7 @@ ORDER BY kl.Ten_khoa, d.Ten_lop", mKy_dang_ky)
                         ' student. The distinct at the next step folds them back, and Ten_he_khac
                         ' is not kept in the result.
                         Dim _sql As String = String.Format("SELECT b.Ky_dang_ky, c.Ky_hieu, c.ten_mon, b.So_tin_chi, d.Ten_lop, f.Si_so, 
-g.Tu_ngay, g.Den_ngay, g.Thu, g.Tiet, hth.Ten_hinh_thuc As Ten_hinh_thuc_hoc, htt.Ten_hinh_thuc As Ten_hinh_thuc_thi,
+g.Tu_ngay, g.Den_ngay, g.Thu, g.Tiet, g.ID_cb, hth.Ten_hinh_thuc As Ten_hinh_thuc_hoc, htt.Ten_hinh_thuc As Ten_hinh_thuc_thi,
 gv.Ho_ten, gv.SDT, kl.Ten_khoa AS Ten_khoa_lop, km.Ten_khoa AS Ten_khoa_mon, csdt.Ten_co_so, hk.Ten_he AS Ten_he_khac 
 FROM PLAN_LopTinChi_TC a JOIN 
 PLAN_MonTinChi_TC b ON a.ID_mon_tc = b.ID_mon_tc JOIN 

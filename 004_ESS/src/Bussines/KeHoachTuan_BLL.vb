@@ -123,12 +123,13 @@ Namespace ESS.Bussines
         End Function
 
         Private Function Numbered(dt As DataTable) As DataTable
-            dt.Columns.Add("Tuan_thu_trong_dot", GetType(Integer))
+            dt.Columns.Add("Tuan_thu_trong_dot", GetType(Integer)) : dt.Columns.Add("Hien_thi", GetType(String))
             Dim k As Integer = 0, last As Object = Nothing
             For Each r As DataRow In dt.Rows
                 If Not Equals(last, r("ID_kh_tuan")) Then k += 1
                 last = r("ID_kh_tuan")
                 r("Tuan_thu_trong_dot") = k
+                r("Hien_thi") = String.Format("Tuần {0} ({1:dd/MM/yyyy} - {2:dd/MM/yyyy})", k, r("Tu_ngay"), r("Den_ngay"))
             Next
             Return dt
         End Function

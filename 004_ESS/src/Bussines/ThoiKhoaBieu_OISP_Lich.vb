@@ -199,7 +199,7 @@ Namespace ESS.Bussines
 
         Private Shared Function ToanTruong(where As String, ParamArray ps() As SqlParameter) As DataTable
             Return Q("SELECT s.ID, s.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, s.Thu, s.Tiet, s.So_tiet, s.Tu_tuan, s.Den_tuan, s.Tu_ngay, s.Den_ngay, " &
-                "s.ID_phong, p.So_phong, s.ID_cb, gv.Ma_cb, gv.Ho_ten, dm.ID_bm, bm.Bo_mon, bm.ID_khoa, l.So_sv_max, m.Ky_hieu_lop_tc, m.So_tin_chi AS So_tc, l.Ten_lop_hp AS Ten_lop_tc, " &
+                "s.ID_phong, p.So_phong, s.ID_cb, gv.Ma_cb, gv.Ho_ten, dm.ID_bm, bm.Bo_mon, bm.ID_khoa, (SELECT MIN(lp.ID_he) FROM STU_Lop lp WHERE lp.ID_lop IN (SELECT * FROM dbo.SplitString(l.ID_lops, ','))) AS ID_he, l.So_sv_max, m.Ky_hieu_lop_tc, m.So_tin_chi AS So_tc, l.Ten_lop_hp AS Ten_lop_tc, " &
                 "CASE WHEN s.Thu >= 0 THEN CONCAT(N'Thứ ', s.Thu + 2, N', tiết ', s.Tiet + 1, '-', s.Tiet + s.So_tiet) ELSE '' END AS Thoi_gian, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so " &
                 "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &

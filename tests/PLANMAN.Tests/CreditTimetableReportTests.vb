@@ -1,0 +1,164 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The print items of the credit timetable screen (menu 203): each shows the term's credit class made by the test.
+<Collection("Program")>
+Public Class CreditTimetableReportTests
+    Private Shared Function Ins(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' The credit class of TimetableScreenTests (Tuesday, periods 1-3, weeks 1-2 of 2029, 3 credits) taught by a lecturer of
+    ' a department of a faculty, with one student of its administrative class; that class has the faculty, a major, a site
+    ' and a curriculum holding the subject; the room lies in a building of the site; periods 1-6 are defined.
+    ' Returns faculty, department, major, site, first period id, curriculum, building, floor.
+    Private Shared Function MakeData(ByRef ids As Integer(), ByRef tc As Integer(), ByRef gv As String) As Integer()
+        ids = TimetableGridTests.MakePlan(2029)
+        tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim khoa = Ins("INSERT INTO dmKhoa (Ma_khoa, Ten_khoa) VALUES (N'K-G', N'Khoa Kỹ thuật G')")
+        Dim bm = Ins("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn Mạng G', " & khoa & ")")
+        Dim cn = Ins("INSERT INTO dmChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (N'CN-G', N'Mạng máy tính G')")
+        Dim cs = Ins("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so, Dia_chi) VALUES (N'CS-G', N'Cơ sở G', N'Số 1 phố G')")
+        Dim dt = Ins("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, Khoa_hoc) VALUES (" & ids(3) & ", 2091)")
+        Dim nha = Ins("INSERT INTO dmToaNha (ID_co_so, Ten_nha) VALUES (" & cs & ", N'Nhà G')")
+        Dim tang = Ins("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng G')")
+        gv = Guid.NewGuid().ToString()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, SDT, ID_bm, id_khoa) VALUES (N'" & gv & "', N'GV-G', N'Nguyễn Văn Giảng', N'0900', " & bm & ", " & khoa & ")")
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & gv & "', N'SV-G', N'Sinh viên G')")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & gv & "', " & ids(4) & ", 0)")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Rut_bot_hoc_phan) VALUES (N'" & gv & "', " & tc(3) & ", 0, 0)")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon) VALUES (" & dt & ", " & tc(1) & ")")
+        Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & ", Ten_viet_tat = N'MTC-G' WHERE ID_mon = " & tc(1))
+        Connect.Execute("UPDATE PLAN_MonTinChi_TC SET So_tin_chi = 3 WHERE ID_mon_tc = " & tc(2))
+        Connect.Execute("UPDATE dmPhongHoc SET ID_co_so = " & cs & ", ID_nha = " & nha & ", ID_tang = " & tang & ", Suc_chua = 40 WHERE ID_phong = " & tc(4))
+        Connect.Execute("UPDATE STU_Lop SET ID_khoa = " & khoa & ", ID_chuyen_nganh = " & cn & ", ID_co_so_dt = " & cs & ", ID_dt = " & dt & ", Nien_khoa = N'2091-2095' WHERE ID_lop = " & ids(4))
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & gv & "', Loai_tiet = 1 WHERE ID_lop_tc = " & tc(3))
+        Dim gio = Ins("INSERT INTO dmGioHoc (Ca, Tiet, Gio_bat_dau, Gio_ket_thuc) VALUES (0, 0, N'07:00', N'07:50')")
+        For t = 1 To 5
+            Connect.Execute("INSERT INTO dmGioHoc (Ca, Tiet, Gio_bat_dau, Gio_ket_thuc) VALUES (" & (t \ 3) & ", " & t & ", N'0" & (7 + t) & ":00', N'0" & (7 + t) & ":50')")
+        Next
+        Return {khoa, bm, cn, cs, gio, dt, nha, tang}
+    End Function
+
+    Private Shared Sub DropData(ids As Integer(), tc As Integer(), gv As String, d As Integer())
+        Connect.Execute("DELETE FROM dmGioHoc WHERE ID >= " & d(4))
+        For Each t In {"PLAN_GiaoVien", "STU_HoSoSinhVien", "STU_DanhSach", "STU_DanhSachLopTinChi"}
+            Connect.Execute("DELETE FROM " & t & If(t = "PLAN_GiaoVien", " WHERE ID_cb", " WHERE ID_sv") & " = N'" & gv & "'")
+        Next
+        Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & d(5))
+        Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & d(5))
+        Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & d(6))
+        Connect.Execute("DELETE FROM dmTang WHERE ID_tang = " & d(7))
+        Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & d(3))
+        Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & d(2))
+        Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & d(1))
+        Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & d(0))
+        TimetableScreenTests.DropCreditClass(tc)
+        TimetableGridTests.DropPlan(ids)
+    End Sub
+
+    ' Opens the screen on the test's period and week 1, chooses its level, faculty, major, intake, class and department,
+    ' presses the print item and answers its dialogs (the lists tick the test's room or lecturer, inputs are typed in turn,
+    ' the date range is the term, a save dialog gets a file); returns the texts of the preview or of the file written.
+    Private Shared Function Print(item As String, inputs As String) As String
+        Dim ids As Integer() = Nothing, tc As Integer() = Nothing, gv As String = Nothing
+        Dim d = MakeData(ids, tc, gv)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Dim files = Enumerable.Range(0, 21).Select(Function(i) IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls")).Concat({IO.Path.Combine(IO.Path.GetTempPath(), "tkb-g.xlsx")}).ToList()
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Assert.True(Program.SignIn("admin"))
+            Dim typed As New Queue(Of String)(inputs.Split(";"c))
+            Using frm As New frmXepThoiKhoaBieuTinChiVALLALIN(), answer As New TimetableGridTests.Modals(Function(f) Respond(f, typed, files.Last()))
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = 2029
+                frm.cmbHocKy.SelectedValue = 1
+                frm.luDot.EditValue = tc(0)
+                frm.cmbTuanThu.SelectedValue = ids(1)
+                frm.btnReload.PerformClick()
+                frm.cmbHe.SelectedValue = ids(3)
+                frm.cmbKhoa.SelectedValue = d(0)
+                frm.cmbChuyenNganh.SelectedValue = d(2)
+                frm.cmbKhoaHoc.SelectedValue = 2091
+                frm.cmbLop.EditValue = CStr(ids(4))
+                frm.cmbBoMon.EditValue = d(1)
+                files.ForEach(Sub(x) IO.File.Delete(x))
+                CType(frm.GetType().GetField("_" & item, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), ToolStripItem).PerformClick()
+                Dim texts = answer.Texts.Concat(Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().ToList().SelectMany(Function(p) TimetableGridTests.ReportTexts(p))).ToList()
+                For Each file In files.Where(Function(x) IO.File.Exists(x)).Take(1)
+                    Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                        texts.AddRange(pkg.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) c.Text)))
+                    End Using
+                Next
+                Return String.Join(" | ", texts.Where(Function(x) x <> "")).Replace(vbCrLf, " ").Replace(vbLf, " ")
+            End Using
+        Finally
+            files.ForEach(Sub(x) IO.File.Delete(x))
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            DropData(ids, tc, gv, d)
+        End Try
+    End Function
+
+    Private Shared Function Respond(f As Form, typed As Queue(Of String), file As String) As Boolean
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+        Dim room = TryCast(f, lorlaVia_ChonPhongHoc), teacher = TryCast(f, lorlaVia_ChonGiaoVien)
+        Dim v = If(room IsNot Nothing, room.grvDanhSach, If(teacher IsNot Nothing, teacher.grvDanhSach, Nothing))
+        If v IsNot Nothing Then
+            For h = 0 To v.RowCount - 1
+                If {"P-TKB", "GV-G"}.Contains(Convert.ToString(v.GetRowCellValue(h, If(room Is Nothing, "Ma_cb", "So_phong")))) Then v.SetRowCellValue(h, "Chon", True)
+            Next
+            If room IsNot Nothing Then room.btnDuyet.PerformClick() Else teacher.btnDuyet.PerformClick()
+        ElseIf TypeOf f Is frmChon_TuNgayDenNgay Then
+            Dim days = all.OfType(Of DateTimePicker)().ToList()
+            days(0).Value = New Date(2029, 9, 3) : days(1).Value = New Date(2029, 9, 16)
+            all.OfType(Of Button)().First(Function(b) b.Text = "Chọn").PerformClick()
+        ElseIf all.OfType(Of ComboBox)().Any(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown) Then
+            all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+            all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+        ElseIf all.OfType(Of TextBox)().Any() AndAlso typed.Count > 0 Then
+            all.OfType(Of TextBox)().First().Text = typed.Dequeue()
+            all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+        Else
+            Return False
+        End If
+        Return True
+    End Function
+
+    ' Each print item of the screen (a row: the item, what its dialogs are answered, texts its preview or file shows).
+    <Theory>
+    <InlineData("printTheoBoMon", "", "BỘ MÔN BỘ MÔN MẠNG G", "Môn tín chỉ TKB | 3 | TKB-TC | TKB-TC.1 | 04/09/2029 | 11/09/2029 | Nguyễn Văn Giảng | Thứ 3, tiết 1-3 | P-TKB")>
+    <InlineData("printTheoKhoa", "", "KHOA KHOA KỸ THUẬT G", "Môn tín chỉ TKB | 3 | TKB-TC | TKB-TC.1 | 04/09/2029 | 11/09/2029 | Nguyễn Văn Giảng | Thứ 3, tiết 1-3 | P-TKB")>
+    <InlineData("btnTKBTuan", "", "Tuần 1 (03/09/2029 - 09/09/2029)", "TKB-TC | Môn tín chỉ TKB | 3 | TKB-TC.1 | Nguyễn Văn Giảng | Thứ 3, tiết 1-3 | P-TKB")>
+    <InlineData("btnPrintAllKy", "", "Hệ: TKB Đợt:1", "Môn tín chỉ TKB | 3 | TKB-TC | TKB-TC.1 | 04/09/2029 | 11/09/2029 | Nguyễn Văn Giảng | Thứ 3, tiết 1-3 | P-TKB")>
+    <InlineData("mnLichMoPhong", "", "Thứ 2 | Thứ 3", "P-TKB | TKB-TC.1")>
+    <InlineData("btnInTienDo", "", "Từ ngày | Đến ngày | 03 | 10", "TKB-TC | Môn tín chỉ TKB | 3 | TKB-TC.1 | 3 | Nguyễn Văn Giảng | P-TKB | Thứ 3, tiết 1-3 | 04/09/2029 | 11/09/2029 | H | H")>
+    <InlineData("btnInTheoLop", "1", "Lớp: TKB-L1", "TKB-TC | Môn tín chỉ TKB | TKB-L1 | TKB-TC.1 | LT  | 1 | CS-G | GV-G | Giảng | 3 | 3 | 123--- | P-TKB | 12")>
+    <InlineData("btnInTkbTheoNgay", "04/09/2029", "Kiểm Tra Thực Hiện Giảng Dạy", "P-TKB | 12---- | GV-G | Nguyễn Văn Giảng | TKB-TC | Môn tín chỉ TKB | TKB-TC.1")>
+    <InlineData("btnInLichTuNgayDenNgay", "03/09/2029;16/09/2029", "Từ ngày: 03/09/2029 đến ngày: 16/09/2029", "TKB-TC | Môn tín chỉ TKB | TKB-L1 | TKB-TC.1 | 1 | LT  | CS-G | GV-G | Giảng | 3 | 3 | 123--- | P-TKB | 12")>
+    <InlineData("btnInTheoPhong", "", "Phòng: P-TKB", "TKB-TC | Môn tín chỉ TKB | TKB-L1 | TKB-TC.1 | LT  | CS-G | GV-G | Giảng | 3 | 3 | 123--- | P-TKB | 12")>
+    <InlineData("btnInTheoGiaoVien", "1", "Giáo viên: Nguyễn Văn Giảng -Mã cán bộ: GV-G -Khoa Kỹ thuật G", "TKB-TC | Môn tín chỉ TKB | TKB-L1 | TKB-TC.1 | LT  | CS-G | GV-G | Giảng | 3 | 3 | 123--- | P-TKB | 12")>
+    <InlineData("btnInTheoLopVALLALIN", "", "LỚP TKB-L1 HỆ HỆ THỬ TKB NGÀNH MẠNG MÁY TÍNH G | Số 1 phố G", "TKB-TC | Môn tín chỉ TKB | 3 | TKB-TC.1 | CS-G | 04/09/2029 | 11/09/2029 | Nguyễn Văn Giảng | 0900")>
+    <InlineData("btnThoiKhoaBieuChiTietVALLALIN", "", "LỚP TKB-L1 HỆ HỆ THỬ TKB", "TKB-TC | Môn tín chỉ TKB | 3 | TKB-TC.1 | LT  | 1 | 3 | Sáng | 1 | 3 | P-TKB | Nguyễn Văn Giảng | 04/09/2029 | 11/09/2029")>
+    <InlineData("btnInThoiKhoaBieuTheoKhoa_PELRINO", "", "THỜI KHÓA BIỂU KHOA KỸ THUẬT G", "TKB-TC | TKB-TC.1 | 3 | LT | 1 | 3 | 1-3 | P-TKB | 04/09/2029 đến 11/09/2029")>
+    <InlineData("btnInTkbTheoLopHanhChinhMauNgang", "", "LỊCH HỌC CHO SV ĐÀO TẠO THEO HỌC CHẾ TÍN HỌC KỲ 1 NĂM HỌC 2029-2030 | TKB-L1", "1 | TKB-TC | 3 | TKB-TC.1 | 1 | 04/09-11/09/2029 | 2 | 3 | 3 | 3 | 1->3 | P-TKB | TKB-L1")>
+    <InlineData("btnInTheoLop_MauTuan", "", "Thực hiện từ ngày 03 tháng 09 năm 2029 | Thứ | Tiết | TKB-L1", "BA | 1-2 | MTC-G | 3-4 | MTC-G | 5-6 | TƯ")>
+    <InlineData("btnKeHoachDaoTao", "", "KẾ HOẠCH ĐÀO TẠO HỌC KỲ 01 NĂM HỌC 2029-2030", "Môn tín chỉ TKB | 3 | TKB-L1 | 1 | 04/09/2029 | 11/09/2029 | Nguyễn Văn Giảng 0900 | Khoa Kỹ thuật G")>
+    <InlineData("btnKeHoachDaoTaoLopVALLALIN", "", "Lớp: TKB-L1", "Môn tín chỉ TKB | 3 | TKB-L1 | 1 | 04/09/2029 | 11/09/2029 | Nguyễn Văn Giảng 0900 | Khoa Kỹ thuật G")>
+    <InlineData("btnInThoiKhoaBieuTheoLopTuan", "", "THỜI KHÓA BIỂU TUẦN 2 NĂM HỌC 2029-2030 - KHOA K-G", "TKB-L1 | TKB-TC - Môn tín chỉ TKB (1-3) P-TKB Nguyễn Văn Giảng")>
+    <InlineData("btnInTKBTheoGiaoVien", "", "Giáo viên | Ngày", "Nguyễn Văn Giảng | Sáng | Môn tín chỉ TKB 3 giờ Bắt đầu lúc 07:00 Lớp: TKB-L1 Phòng/Xưởng: P-TKB")>
+    <InlineData("btnInTkbTheoLopHanhChinh_DORRINOR", "", "Lớp | Ngày", "TKB-L1 | Sáng | Môn tín chỉ TKB 3 giờ Bắt đầu lúc 07:00 GV 1: Nguyễn Văn Giảng Phòng/Xưởng: P-TKB")>
+    <InlineData("btnInTkbTheoLopHanhChinhCoSo_DORRINOR", "", "Tên lớp | Ngày", "TKB-L1 | Sáng | Môn tín chỉ TKB 3 giờ Bắt đầu lúc 07:00 GV 1: Nguyễn Văn Giảng Phòng/Xưởng: P-TKB")>
+    <InlineData("btnInTheoKhoaHoc", "", "CN-G TKB - KHÓA 2091 KỲ I", "Ba | Sáng | Môn tín chỉ TKB (tiết 1,2,3)")>
+    <InlineData("btnInTheoKhoaHoc_PRITELIX", "Ban hành G", "THỜI KHÓA BIỂU KHÓA 2091 | HỌC KỲ 01 NĂM HỌC 2029-2030 | HỌC TỪ NGÀY 03/09/2029 - 16/09/2029 | Ban hành G", "Môn tín chỉ TKB(3..) P: P-TKB GV: Nguyễn Văn Giảng 04/09/2029-11/09/2029")>
+    <InlineData("btnInTKBTheoKhoa_OBSADEX", "", "KHÓA 2091 HỆ TKB", "3 | Sáng | 1-2 | Môn tín chỉ TKB | 3-4 | Môn tín chỉ TKB")>
+    <InlineData("btnInTkbTheoLopHanhChinhMauTuan_PRIVIDEX", "", "LỚP TKB-L1 (CƠ SỞ G)", "1 | 03/09 đến 09/09 | TKB-TC | 2 | 10/09 đến 16/09 | TKB-TC")>
+    <InlineData("btnInTkbTheoLopHanhChinhMauMon_DORRINOR", "", "LỚP TKB-L1 (CƠ SỞ G)", "TKB-TC: Môn tín chỉ TKB | Nguyễn Văn Giảng | P-TKB | S5")>
+    <InlineData("btnOBSATEC_ThoiKhoaBieuLop", "", "Thời khóa biểu Học kỳ I năm học 2029-2030", "1 | TKB-L1 | TKB-TC | Môn tín chỉ TKB")>
+    <InlineData("btnLANNONIA_TkbLopHanhChinh", "", "THỨ | 2 | 3", "TKB-L1 | Môn tín chỉ TKB Nguyễn Văn Giảng P-TKB Bắt đầu 04.09.2029")>
+    Public Sub PrintItem_ShowsTheTermsCreditClass(item As String, inputs As String, title As String, row As String)
+        Dim texts = Print(item, inputs)
+        Assert.Contains(title, texts)
+        Assert.Contains(row, texts)
+    End Sub
+End Class
