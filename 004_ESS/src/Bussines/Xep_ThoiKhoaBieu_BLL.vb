@@ -523,7 +523,16 @@ Namespace ESS.Bussines
         End Function
 
         Public Function Baocao_PLAN__giaovien_Print(ID_bm As Object) As DataTable
-            Return Baocao_PLAN__giaovien(ID_bm)
+            Return PrintLayout(Baocao_PLAN__giaovien(ID_bm))
+        End Function
+
+        ' The week reports' layout: column "d.p" (day d, period p of the first four) is named "N" & d & (p + 1), as they bind.
+        Private Shared Function PrintLayout(dt As DataTable) As DataTable
+            For Each c As DataColumn In dt.Columns
+                Dim p = c.ColumnName.Split("."c)
+                If p.Length = 2 AndAlso CInt(p(1)) < 4 Then c.ColumnName = "N" & p(0) & (CInt(p(1)) + 1)
+            Next
+            Return dt
         End Function
 
         ' The classes' timetable limited to the sessions of the department's subjects (dmMonHoc.ID_bm).
@@ -541,7 +550,7 @@ Namespace ESS.Bussines
         End Function
 
         Public Function Baocao_PLAN__phong_Print() As DataTable
-            Return Baocao_PLAN__phong()
+            Return PrintLayout(Baocao_PLAN__phong())
         End Function
 
         ' Placed periods of the week by class / by lecturer.

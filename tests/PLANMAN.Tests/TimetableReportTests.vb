@@ -1,0 +1,63 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The timetable screens' print buttons (issue 22): each shows its report in the preview with the rows the test made.
+<Collection("Program")>
+Public Class TimetableReportTests
+    Private Shared Function Ins(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' Raises a control's Click, as a click on a tab header does.
+    Private Shared Sub ClickOn(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_PrintsTheWeekInTheTwoSessionLayout_ByClassLecturerAndRoom()
+        Dim ids = TimetableGridTests.MakePlan()
+        Const gv As String = "00000000-0000-0000-0000-00000000c201"
+        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-R1', N'Môn in TKB')")
+        Dim km = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
+        Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-IN1')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'GV-IN', N'Giảng viên in', 1)")
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, ID_phong, Top_thu, Da_xep_lich) VALUES (" & km & ", " & ids(2) & ", 1, 0, 2, N'" & gv & "', " & ph & ", 1, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim o = TryCast(f, frmTKB_open)
+                                                                  If o Is Nothing Then Return False
+                                                                  o.lstNamhoc.SelectedValue = "2091-2092" : o.radKy1.Checked = True : o.cmdOpen.PerformClick()
+                                                                  Return True
+                                                              End Function)
+                    frm.cmdOpen.PerformClick()
+                    frm.cmbTuan.SelectedValue = ids(2)
+                End Using
+                ' the class tab is shown first, then the lecturer and room tabs; each is printed (Tuesday's first period is N5 / N11)
+                For Each pr In {Tuple.Create(0, "TKB-L1", "THỜI KHÓA BIỂU TUẦN THỨ 2"), Tuple.Create(1, "Giảng viên in", "THỜI KHÓA BIỂU THEO GIÁO VIÊN TUẦN THỨ 2"),
+                                 Tuple.Create(2, "P-IN1", "THỜI KHÓA BIỂU THEO PHÒNG TUẦN THỨ 2")}
+                    frm.TabControl1.SelectedIndex = pr.Item1
+                    ClickOn(frm.TabControl1)
+                    Using shown As New TimetableGridTests.Modals()
+                        frm.InTheoMẫuTKBMớiToolStripMenuItem.PerformClick()
+                        Assert.Empty(shown.Seen)
+                    End Using
+                    Dim texts = TimetableGridTests.ReportTexts()
+                    Assert.Contains(pr.Item3, texts)
+                    Dim row = texts.SkipWhile(Function(t) t <> pr.Item2).ToList()
+                    Assert.Equal({"TKB-R1 P-IN1", "TKB-L1 TKB-R1 P-IN1", "TKB-L1 TKB-R1"}(pr.Item1), row(5))
+                Next
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2))
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & km)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ph)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+End Class
