@@ -60,4 +60,45 @@ Public Class TimetableReportTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    <Fact>
+    Public Sub ThoiKhoaBieuTheoDot_PrintsTheFacultysOrTheSchoolsClassesWithoutTheirKeyColumns()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim khoa = Ins("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa In')")
+        Dim bm = Ins("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn In', " & khoa & ")")
+        Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE ID_mon = " & tc(1))
+        Dim tieuDe = Ins("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_Ten_truong) VALUES (N'TRƯỜNG IN')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
+                                                                  If o Is Nothing Then Return False
+                                                                  o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030
+                                                                  o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
+                                                                  Return True
+                                                              End Function)
+                    frm.cmdMo.PerformClick()
+                End Using
+                ' the faculty's timetable, then the whole school's (no faculty chosen), which adds the managing faculty
+                For Each k In {khoa, -1}
+                    If k > 0 Then frm.cmbID_Khoa_quan_ly.SelectedValue = k Else frm.cmbID_Khoa_quan_ly.SelectedIndex = -1
+                    frm.cmdIn.PerformClick()
+                    Dim texts = TimetableGridTests.ReportTexts()
+                    Assert.Contains(texts, Function(t) t.Contains(If(k > 0, "ĐƠN VỊ: KHOA IN", "ĐƠN VỊ: PHÒNG ĐÀO TẠO")))
+                    Dim head = {"STT", "Mã học phần", "Tên học phần", "Số tín chỉ", "Tên lớp tín chỉ", "Giáo viên", "Phòng học", "Thời gian", "Lớp sinh hoạt"}
+                    Dim row = {"1", "TKB-TC", "Môn tín chỉ TKB", "", "TKB-TC.1", "", "P-TKB", "Thứ 3(T1-3)", "TKB-L1"}
+                    If k < 0 Then head = head.Concat({"Khoa quản lý"}).ToArray() : row = row.Concat({"Khoa In"}).ToArray()
+                    Assert.Equal(head.Concat(row), texts.SkipWhile(Function(t) t <> "STT").Take(head.Length * 2))
+                Next
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & tieuDe)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & bm)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & khoa)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
