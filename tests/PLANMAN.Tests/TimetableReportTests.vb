@@ -101,4 +101,49 @@ Public Class TimetableReportTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    <Fact>
+    Public Sub XepLichTheoPhong_PrintsTheFreeRoomsOfEachFloorInTheDatesAndPeriodsTyped()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim nha = Ins("INSERT INTO dmToaNha (Ten_nha) VALUES (N'Nhà IN')")
+        Dim tang = Ins("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng IN')")
+        Dim free = Ins("INSERT INTO dmPhongHoc (So_phong, ID_nha, ID_tang) VALUES (N'P-IN2', " & nha & ", " & tang & ")")
+        Connect.Execute("UPDATE dmPhongHoc SET ID_nha = " & nha & ", ID_tang = " & tang & " WHERE ID_phong = " & tc(4))
+        Dim texts As List(Of String) = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXepThoiKhoaBieuTinChiVALLALIN(), answer As New TimetableGridTests.Modals(
+                Function(f)
+                    Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                    If box IsNot Nothing Then ' the two input boxes: the dates, then the periods
+                        box.Text = If(f.Controls.OfType(Of Label)().Any(Function(l) l.Text.Contains("ngày")), "2030/09/03-2030/09/16", "1-8")
+                        f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                        Return True
+                    End If
+                    Dim x = TryCast(f, lorlaVia_XemVaXepThoiKhoaBieuTheoPhong)
+                    If x Is Nothing Then Return False
+                    x.luTu_tuan.EditValue = 1 : x.luDen_tuan.EditValue = 2
+                    x.btnInDanhSachPhongTrong.PerformClick()
+                    texts = TimetableGridTests.ReportTexts()
+                    x.Close()
+                    Return True
+                End Function)
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = 2030
+                frm.cmbHocKy.SelectedValue = 1
+                frm.luDot.EditValue = tc(0)
+                frm.cmbTuanThu.SelectedValue = ids(1)
+                frm.btnReload.PerformClick()
+                frm.btnXepLichTheoPhong.PerformClick()
+            End Using
+            Assert.Contains(texts, Function(t) t.Contains("TÍNH TỪ NGÀY 2030/09/03 ĐẾN NGÀY 2030/09/16"))
+            Assert.Equal({"Nhà IN", "Tầng IN", "1"}, texts.SkipWhile(Function(t) t <> "Nhà IN").Take(3))
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & free)
+            Connect.Execute("DELETE FROM dmTang WHERE ID_tang = " & tang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & nha)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
