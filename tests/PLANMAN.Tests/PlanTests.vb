@@ -485,6 +485,55 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' Copying last year's plans to this year: a class of the previous intake is matched with the class of the same rank
+    ' in the next one on their common curriculum subject, and its term plan with its weekly periods is copied over.
+    <Fact>
+    Public Sub SaoChepNamCuSangNamMoi_MatchesThePreviousIntakesClasses_AndCopiesTheirPlans()
+        Dim y = Date.Today.Year - 4
+        Dim nams = {y & "-" & (y + 1), (y + 1) & "-" & (y + 2)}
+        Dim plans = nams.Select(Function(n) NewTermPlan(n)).ToArray()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ sao chép năm')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN sao chép năm')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (" & idHe & ")")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SN-M1', N'Môn sao chép năm')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 3)")
+        Dim lops = {0, 1}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_dt, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'SN-LOP" & i & "', " & idHe & ", " & idCn & ", " & idDt & ", " & (70 + i) & ", N'" & (y + i) & "-" & (y + i + 4) & "', 0)")).ToArray()
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, So_hoc_trinh) VALUES (" & lops(0) & ", " & idMon & ", 1, N'" & nams(0) & "', 30, 3)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet) VALUES (" & idKhMon & ", " & plans(0)(2) & ", 6, 6)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmSaoChepAllNamCuSangNamMoi()
+                frm.Show()
+                frm.cmbHoc_ky_from.SelectedValue = 1
+                frm.cmbHoc_ky_to.SelectedValue = 1
+                frm.cmbNam_hoc_from.SelectedValue = y
+                frm.cmbNam_hoc_to.SelectedValue = y + 1
+                frm.btnKhopDanhSach.PerformClick()
+                Dim view = frm.grvDanhSach
+                Assert.Equal({"SN-LOP0>SN-LOP1:Môn sao chép năm"}, Enumerable.Range(0, view.RowCount).Select(Function(i) view.GetRowCellValue(i, "Ten_lop_from") & ">" & view.GetRowCellValue(i, "Ten_lop_to") & ":" & view.GetRowCellValue(i, "Ten_mon_to")))
+                frm.ckAll.Checked = True
+                frm.btnImportKeHoachMon.PerformClick()
+            End Using
+            Dim copied = Connect.SelectTable("SELECT km.Ly_thuyet, c.So_tiet_ly_thuyet, c.ID_kh_tuan FROM PLAN_KeHoachMon km JOIN PLAN_KehoachMonChiTiet c ON c.ID_kh_mon = km.ID_kh_mon WHERE km.ID_lop = " & lops(1) & " AND km.Nam_hoc = N'" & nams(1) & "'").Rows(0)
+            Assert.Equal({"30", "6", CStr(plans(1)(2))}, copied.ItemArray.Select(Function(v) CStr(v)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            For Each n In nams
+                DeleteTermPlan(n)
+            Next
+            For Each f In IO.Directory.GetFiles(Application.StartupPath, "temp*.xls")
+                IO.File.Delete(f)
+            Next
+        End Try
+    End Sub
+
     ' Copying a class's year plan to the ticked classes of its level, intake and specialisation.
     <Fact>
     Public Sub KeHoachNam_SaoChepTheoLop_CopiesAClassesWeeksToTheTickedClasses()
