@@ -194,6 +194,42 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' The specialisations' plan: a digit typed over the selected week cells of a subject places that many periods a week
+    ' (the last week takes what remains), saved as the subject plan's weekly periods.
+    <Fact>
+    Public Sub KeHoachMonChuyenNganh_PlacesTypedPeriodsInTheSelectedWeeks_AndSavesThem()
+        Dim nam = Date.Today.Year + 4
+        Dim namHoc = nam & "-" & (nam + 1)
+        Dim plan = NewTermPlan(namHoc)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'CNT-M1', N'Môn xếp tiết')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'CNT-LOP1', 29, 0)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 4, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmKeHoachMonChuyenNganh(), answer As New Dialogs("OK")
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = nam
+                frm.cmbHocKy.SelectedValue = 1
+                frm.btnLoad.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_mon")) = "Môn xếp tiết")
+                view.ClearSelection()
+                view.SelectCell(h, view.Columns("T_" & plan(1)))
+                view.SelectCell(h, view.Columns("T_" & plan(2)))
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach.Controls.OfType(Of DataGridView)().First(), {New KeyPressEventArgs("3"c)})
+                frm.btnSave.PerformClick()
+                Assert.Equal(1, answer.Seen.Count)
+            End Using
+            Assert.Equal({plan(1) & ":3", plan(2) & ":1"}, Connect.SelectTable("SELECT ID_kh_tuan, So_tiet_ly_thuyet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " ORDER BY ID_kh_tuan").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' The year plan: a symbol per class and week, chosen over the selected week cells, saved and printed per class.
     <Fact>
     Public Sub LapKeHoachNam_MarksSelectedWeeksOfAClass_SavesAndPrintsThem()
