@@ -230,6 +230,58 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' The bridging-course plan: the focused plan's periods and class counts typed in, its credits taken from the curriculum.
+    <Fact>
+    Public Sub KeHoachMonChiTietLienThong_UpdatesAPlansFigures_AndItsCreditsFromTheCurriculum()
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (NULL)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LTC-M1', N'Môn liên thông số')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 3)")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ LTC')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN LTC')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa LTC')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_khoa, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'LTC-K1', " & idHe & ", " & idCn & ", " & idKhoa & ", " & idDt & ", 1, 0)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & idLop & ", " & idMon & ", 0, 30, 10, 1)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, Tu_ngay, Den_ngay, So_tiet_ly_thuyet, So_tiet_thuc_hanh) VALUES (" & idKhMon & ", 0, '2030-03-11', '2030-03-17', 4, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), value = 10
+            Using frm As New lorlaVia_KeHoachMonChiTietLienThong(),
+                  answer = OnModal(seen, Sub(d)
+                                             If d.Controls.OfType(Of TextBox)().Any() Then
+                                                 value += 1
+                                                 d.Controls.OfType(Of TextBox)().First().Text = value.ToString
+                                             End If
+                                             If d.AcceptButton IsNot Nothing Then d.AcceptButton.PerformClick()
+                                         End Sub)
+                frm.Show()
+                frm.luLop.ShowPopup()
+                Dim classes = frm.luLop.Properties.View
+                classes.SelectRow(Enumerable.Range(0, classes.RowCount).Single(Function(i) CStr(classes.GetRowCellValue(i, "Ten_lop")) = "LTC-K1"))
+                frm.luLop.ClosePopup()
+                frm.dtpTuNgay.Value = New Date(2030, 3, 4)
+                frm.dtpDenNgay.Value = New Date(2030, 3, 24)
+                frm.btnTai.PerformClick()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu")) = "LTC-M1")
+                For Each bar In {frm.btnCapNhatSoTietLyThuyet, frm.btnCapNhatSoTietThucHanh, frm.btnCapNhatSoLopThucHanh, frm.btnCapNhatSoLopLyThuyet, frm.btnCapNhatSoTinChiTheoCTDT}
+                    bar.PerformClick()
+                Next
+            End Using
+            Assert.Equal(5, seen.Count)
+            Assert.Equal("11,12,13,14,3", Connect.ExecuteScalar("SELECT CONCAT(Ly_thuyet, ',', Thuc_hanh, ',', So_top, ',', So_lop_LT, ',', So_hoc_trinh) FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
     ' The year plan: a symbol per class and week, chosen over the selected week cells, saved and printed per class.
     <Fact>
     Public Sub LapKeHoachNam_MarksSelectedWeeksOfAClass_SavesAndPrintsThem()
