@@ -139,6 +139,46 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' Copying the focused class's weekly periods to the other classes chosen, for the subjects they plan too.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_CopiesAClassesWeeksToTheChosenClasses()
+        Const namHoc As String = "2036-2037"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ sao chép lớp')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN sao chép lớp')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M1', N'Môn sao chép lớp')")
+        Dim lops = {"SL-A", "SL-B"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, Khoa_hoc, Ra_truong) VALUES (N'" & t & "', " & idHe & ", " & idCn & ", 36, 0)")).ToArray()
+        Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & kms(0) & ", " & plan(1) & ", 5)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is frmKeHoachMonChiTietCopy Then
+                                                 CType(d, frmKeHoachMonChiTietCopy).cmbLopList.SetEditValue(CStr(lops(1)))
+                                                 CType(d, frmKeHoachMonChiTietCopy).cmdCopy.PerformClick()
+                                             ElseIf d.AcceptButton IsNot Nothing Then
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = kms(0))
+                frm.barSaoChepKeHoach.PerformClick()
+            End Using
+            Assert.Equal(6, seen.Count)
+            Assert.Equal(5, CInt(Connect.ExecuteScalar("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & kms(1) & " AND ID_kh_tuan = " & plan(1))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub KeHoachMonChiTiet_OpeningATermPlanWithoutSubjects_SaysSo()
         Const namHoc As String = "2092-2093"
