@@ -251,8 +251,8 @@ WHERE c.Hoc_ky = " & mHoc_ky & " AND c.Nam_hoc = '" & Replace(mNam_hoc, "'", "''
                             '-----add
                             dtSource.Rows(j)("ID_lop_ghep") = idlopghepnew
                             dtSource.Rows(j)("Ten_lop_ghep") = dr("Ten_lop_ghep").ToString
-                            dtSource.Rows(j)("ID_lops") = IIf(String.IsNullOrEmpty(dtSource.Rows(j)("ID_lops").ToString), "", dtSource.Rows(j)("ID_lops") + ",") + GetTableList(dtChon, "ID_lop")
-                            dtSource.Rows(j)("ID_kh_mons") = IIf(String.IsNullOrEmpty(dtSource.Rows(j)("ID_kh_mons").ToString), "", dtSource.Rows(j)("ID_kh_mons") + ",") + GetTableList(dtChon, "ID_kh_mon")
+                            dtSource.Rows(j)("ID_lops") = IIf(String.IsNullOrEmpty(dr("ID_lops").ToString), "", dr("ID_lops") + ",") + GetTableList(dtChon, "ID_lop")
+                            dtSource.Rows(j)("ID_kh_mons") = IIf(String.IsNullOrEmpty(dr("ID_kh_mons").ToString), "", dr("ID_kh_mons") + ",") + GetTableList(dtChon, "ID_kh_mon")
                             dtSource.Rows(j)("ID_cb") = dr("ID_cb").ToString
                             dtSource.Rows(j)("Ma_cb") = dr("Ma_cb").ToString
                             dtSource.Rows(j)("Ho_ten") = dr("Ho_ten").ToString

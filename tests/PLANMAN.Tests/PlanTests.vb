@@ -238,6 +238,55 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' A merged class of a subject: another class's plan added to it, then taken out again, then the merged class dissolved.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_AddsAClassToAMergedClass_TakesItOut_AndDissolvesIt()
+        Const namHoc As String = "2034-2035"
+        NewTermPlan(namHoc)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GT-M1', N'Môn ghép thêm')")
+        Dim lops = {"GT-A", "GT-B", "GT-C"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'" & t & "', 34, 0)")).ToArray()
+        Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")).ToArray()
+        Dim idGhep = NewId("INSERT INTO Plan_LopGhep (Ten_lop_ghep, ID_lops, ID_kh_mons) VALUES (N'GT-A_GT-B', N'" & lops(0) & "," & lops(1) & "', N'" & kms(0) & "," & kms(1) & "')")
+        Connect.Execute("INSERT INTO PLAN_LopGhepChiTiet (ID_lop_ghep, ID_kh_mon) VALUES (" & idGhep & ", " & kms(0) & "), (" & idGhep & ", " & kms(1) & ")")
+        Connect.Execute("UPDATE PLAN_KeHoachMon SET ID_lop_ghep = " & idGhep & " WHERE ID_kh_mon IN (" & kms(0) & "," & kms(1) & ")")
+        Dim ghep = "SELECT CONCAT(ID_lops, '|', ID_kh_mons) FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is lorlaVia_LuaChonLopMonHanhChinh Then
+                                                 CType(d, lorlaVia_LuaChonLopMonHanhChinh).chkAll.Checked = True
+                                                 CType(d, lorlaVia_LuaChonLopMonHanhChinh).btnLuu.PerformClick()
+                                             ElseIf d.AcceptButton IsNot Nothing Then
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                Dim focus = Sub(km As Integer) view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = km)
+                focus(kms(0))
+                frm.btnGhepThemLop.PerformClick()
+                Assert.Equal(String.Join(",", lops) & "|" & String.Join(",", kms), Connect.ExecuteScalar(ghep))
+                Assert.Equal(idGhep, CInt(Connect.ExecuteScalar("SELECT ID_lop_ghep FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & kms(2))))
+                focus(kms(2))
+                frm.btnXoaLopKhoiLopGhep.PerformClick()
+                Assert.Equal(lops(0) & "," & lops(1) & "|" & kms(0) & "," & kms(1), Connect.ExecuteScalar(ghep))
+                focus(kms(0))
+                frm.btnXoaGhepLop.PerformClick()
+            End Using
+            Assert.Equal(7, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep)))
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT SUM(ID_lop_ghep) FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_LopGhepChiTiet WHERE ID_lop_ghep = " & idGhep)
+            Connect.Execute("DELETE FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' The specialisations' plan takes each class's subjects of the term from its curriculum, then lists them.
     <Fact>
     Public Sub KeHoachMonChuyenNganh_TakesTheTermsSubjectsFromTheCurriculum()
@@ -667,6 +716,7 @@ Public Class PlanTests
         Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet) VALUES (" & idKhMon & ", " & plans(0)(2) & ", 6, 6)")
         Try
             Assert.True(Program.SignIn("admin"))
+            mdlCommon.getGlobalHocKy = -1 ' no term kept from another screen (frmGiayBaoGiangDay keeps 0)
             Using frm As New frmSaoChepAllNamCuSangNamMoi()
                 frm.Show()
                 frm.cmbHoc_ky_from.SelectedValue = 1
