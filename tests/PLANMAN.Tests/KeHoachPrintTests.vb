@@ -123,14 +123,14 @@ Public Class KeHoachPrintTests
     End Sub
 
     ' A class of a level, faculty and specialisation, whose curriculum subject is planned in term 1 of namHoc with a
-    ' lecturer and 5 periods in the term's second week; returns the ids (He, Cn, Khoa, Dt, Mon, Lop, KhMon).
+    ' lecturer and 5 periods in the term's second week (45 theory periods in the curriculum); returns the ids (He, Cn, Khoa, Dt, Mon, Lop, KhMon).
     Private Shared Function NewPlannedClass(namHoc As String, plan As Integer()) As Integer()
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ kế hoạch in')")
         Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN kế hoạch in')")
         Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa kế hoạch in')")
         Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (" & idHe & ")")
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KI-M1', N'Môn kế hoạch in')")
-        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu) VALUES (" & idDt & ", " & idMon & ", 1)")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet) VALUES (" & idDt & ", " & idMon & ", 1, 45)")
         Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_khoa, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'KI-LOP1', " & idHe & ", " & idCn & ", " & idKhoa & ", " & idDt & ", 64, 0)")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'KI-CB1', N'KI-CB1', N'Giảng viên kế hoạch in', 1)")
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, So_hoc_trinh, STT_mon, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 0, 2, 1, N'KI-CB1')")
@@ -389,6 +389,55 @@ Public Class KeHoachPrintTests
         Finally
             IO.File.Delete(file)
             DeleteYearPlanClass(ids, namHoc)
+        End Try
+    End Sub
+
+    ' The term's plans read from an Excel file: each class and subject of the file gets its plan anew from the class's
+    ' curriculum, with the file's lecturer, class counts and weekly periods.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ImportsTheTermsPlansFromExcel()
+        Const namHoc As String = "2032-2033"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewPlannedClass(namHoc, plan)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "KHI-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using pkg As New OfficeOpenXml.ExcelPackage()
+            Dim ws = pkg.Workbook.Worksheets.Add("Kế hoạch")
+            Dim cells = {"Ten_lop", "Ky_hieu", "Ma_cb", "So_top", "So_lop_LT", "Ten_lop_ghep", "T." & plan(1), "KI-LOP1", "KI-M1", "KI-CB1", "2", "1", "", "3"}
+            For i = 0 To cells.Length - 1
+                ws.Cells(i \ 7 + 1, i Mod 7 + 1).Value = cells(i)
+            Next
+            pkg.SaveAs(New IO.FileInfo(file))
+        End Using
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), answers As New Queue(Of String)({"1", namHoc})
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmImport Then
+                                                           Dim f = CType(d, frmImport)
+                                                           f.btnImport.PerformClick()
+                                                           f.cmbChonFile.SelectedIndex = 0
+                                                           f.btnDong_bo.PerformClick()
+                                                       ElseIf d.Controls.OfType(Of TextBox)().Any() Then
+                                                           d.Controls.OfType(Of TextBox)().First().Text = answers.Dequeue()
+                                                           d.AcceptButton.PerformClick()
+                                                       ElseIf d.Text = "Xác nhận" Then
+                                                           d.AcceptButton.PerformClick()
+                                                       Else
+                                                           SaveAs(d, file, "Open")
+                                                       End If
+                                                   End Sub)
+                frm.barImportExcel.PerformClick()
+            End Using
+            Assert.Equal("Thông báo: Thành công", seen.Last())
+            Dim km = Connect.SelectTable("SELECT km.ID_kh_mon, km.Ly_thuyet, km.So_top, km.So_lop_LT, km.ID_cb FROM PLAN_KeHoachMon km WHERE km.ID_lop = " & ids(5)).Rows.Cast(Of DataRow).Single()
+            Assert.Equal({"45", "2", "1", "KI-CB1"}, {CStr(km("Ly_thuyet")), CStr(km("So_top")), CStr(km("So_lop_LT")), CStr(km("ID_cb"))})
+            Assert.Equal({plan(1) & ":3"}, Connect.SelectTable("SELECT ID_kh_tuan, So_tiet_ly_thuyet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & CInt(km("ID_kh_mon"))).Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)))
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_lop = " & ids(5) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & ids(5))
+            DeletePlannedClass(ids, namHoc)
         End Try
     End Sub
 End Class
