@@ -440,4 +440,66 @@ Public Class KeHoachPrintTests
             DeletePlannedClass(ids, namHoc)
         End Try
     End Sub
+
+    ' The merged classes' template saved, filled in and read back: the row's class and the other classes named in its
+    ' merged class form the merged class of the subject, the missing class's plan copied from the row's.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_SavesTheMergedClassTemplate_AndMergesTheClassesItLists()
+        Const namHoc As String = "2030-2031"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'MG-M1', N'Môn ghép mẫu')")
+        Dim lops = {"MG-A", "MG-B"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'" & t & "', 30, 0)")).ToArray()
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & lops(0) & ", " & idMon & ", 1, N'" & namHoc & "', 30)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & idKhMon & ", " & plan(2) & ", 4)")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "MG-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), answers As New Queue(Of String)({"1", namHoc})
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen)
+                Using answer = PlanTests.OnModal(seen, Sub(d) SaveAs(d, file))
+                    frm.barTaiMauCapNhatLopGhep.PerformClick()
+                End Using
+                Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                    Dim ws = pkg.Workbook.Worksheets(1)
+                    Assert.Equal({"Ten_lop", "Ten_mon", "Ky_hieu", "Lop_ghep"}, Enumerable.Range(1, 4).Select(Function(c) ws.Cells(1, c).Text))
+                    Dim row = {"MG-A", "Môn ghép mẫu", "MG-M1", "MG-A_MG-B"}
+                    For c = 0 To 3
+                        ws.Cells(2, c + 1).Value = row(c)
+                    Next
+                    pkg.Save()
+                End Using
+                Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                           If TypeOf d Is frmImport Then
+                                                               Dim f = CType(d, frmImport)
+                                                               f.btnImport.PerformClick()
+                                                               f.cmbChonFile.SelectedIndex = 0
+                                                               f.btnDong_bo.PerformClick()
+                                                           ElseIf d.Controls.OfType(Of TextBox)().Any() Then
+                                                               d.Controls.OfType(Of TextBox)().First().Text = answers.Dequeue()
+                                                               d.AcceptButton.PerformClick()
+                                                           ElseIf d.Text = "Xác nhận" Then
+                                                               d.AcceptButton.PerformClick()
+                                                           Else
+                                                               SaveAs(d, file, "Open")
+                                                           End If
+                                                       End Sub)
+                    frm.barCapNhatLopGhep.PerformClick()
+                End Using
+            End Using
+            Assert.Equal("Thông báo: Thành công", seen.Last())
+            Dim kmB = Connect.SelectTable("SELECT ID_kh_mon, ID_lop_ghep FROM PLAN_KeHoachMon WHERE ID_lop = " & lops(1)).Rows(0)
+            Assert.Equal("MG-A_MG-B", Connect.ExecuteScalar("SELECT Ten_lop_ghep FROM Plan_LopGhep WHERE ID_lop_ghep = " & CInt(kmB("ID_lop_ghep"))))
+            Assert.Equal(kmB("ID_lop_ghep"), Connect.ExecuteScalar("SELECT ID_lop_ghep FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon))
+            Assert.Equal(4, CInt(Connect.ExecuteScalar("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & CInt(kmB("ID_kh_mon")) & " AND ID_kh_tuan = " & plan(2))))
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_LopGhepChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM Plan_LopGhep WHERE Ten_lop_ghep = N'MG-A_MG-B'")
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
