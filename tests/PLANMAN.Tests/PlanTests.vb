@@ -179,6 +179,39 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' Splitting the focused class's subject plan into more sections: each new section copies the plan and its weeks.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_SplitsAClassesSubjectPlanIntoSections()
+        Const namHoc As String = "2028-2029"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TL-LOP1', 28, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TL-M1', N'Môn tách lớp')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & idKhMon & ", " & plan(1) & ", 3)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If d.Controls.OfType(Of TextBox)().Any() Then d.Controls.OfType(Of TextBox)().First().Text = "2"
+                                             d.AcceptButton.PerformClick()
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = idKhMon)
+                frm.btnMnTachLop.PerformClick()
+                Assert.Equal(3, Enumerable.Range(0, view.DataRowCount).Count(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu")) = "TL-M1"))
+            End Using
+            Assert.Equal(4, seen.Count)
+            Assert.Equal({"30:3", "30:3", "30:3"}, Connect.SelectTable("SELECT km.Ly_thuyet, c.So_tiet FROM PLAN_KeHoachMon km JOIN PLAN_KehoachMonChiTiet c ON c.ID_kh_mon = km.ID_kh_mon WHERE km.ID_lop = " & idLop & " AND c.ID_kh_tuan = " & plan(1)).Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub KeHoachMonChiTiet_OpeningATermPlanWithoutSubjects_SaysSo()
         Const namHoc As String = "2092-2093"
