@@ -782,6 +782,32 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' The year plan's symbol catalogue: a symbol added in its grid is saved and shown in the plan's legend.
+    <Fact>
+    Public Sub LapKeHoachNam_AddsASymbolToTheCatalogue_ShownInTheLegend()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is lorlaVia_DMKeHoach_KyHieu Then
+                                                 Dim dt = CType(d.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable)
+                                                 dt.Rows.Add(DBNull.Value, "Ж", "Ký hiệu danh mục thử", DBNull.Value, Color.Gold.ToArgb(), Color.Black.ToArgb())
+                                                 d.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of Button)().First(Function(b) b.Text = "Lưu").PerformClick()
+                                             End If
+                                         End Sub)
+                frm.Show()
+                frm.btnQuanLyKyHieu.PerformClick()
+                Dim legend = CType(frm.grcKyHieu.DataSource, DataTable)
+                Assert.Contains(legend.Rows.Cast(Of DataRow).SelectMany(Function(r) r.ItemArray), Function(v) Convert.ToString(v) = "Ký hiệu danh mục thử")
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal(Color.Gold.ToArgb(), CInt(Connect.ExecuteScalar("SELECT bgColor FROM dmKeHoachKyHieu WHERE Ky_hieu = N'Ж'")))
+        Finally
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE Ky_hieu = N'Ж'")
+        End Try
+    End Sub
+
     ' Copying a class's year plan to the ticked classes of its level, intake and specialisation.
     <Fact>
     Public Sub KeHoachNam_SaoChepTheoLop_CopiesAClassesWeeksToTheTickedClasses()
