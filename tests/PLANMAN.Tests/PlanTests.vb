@@ -685,7 +685,7 @@ Public Class PlanTests
     End Sub
 
     ' The focused class's weekly periods of a subject copied to the other class ticked among those planning it; then the
-    ' ticked plans locked and unlocked.
+    ' ticked plans locked and unlocked, as the function's log lists.
     <Fact>
     Public Sub KeHoachMonChiTiet_CopiesASubjectsWeeksToAnotherClass_AndLocksAndUnlocksPlans()
         Const namHoc As String = "2040-2041"
@@ -721,6 +721,10 @@ Public Class PlanTests
                     x.Item1.PerformClick()
                     Assert.Equal(x.Item2, CInt(Connect.ExecuteScalar("SELECT SUM(CAST(Lock AS INT)) FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)))
                 Next
+                frm.barLog.PerformClick()
+                Using log = Application.OpenForms.OfType(Of lorlaVia_TraLog)().Single()
+                    Assert.Contains("admin mở khóa lớp SC-LOP2 môn Môn sao chép tiến độ", Enumerable.Range(0, log.grvDanhSach.RowCount).Select(Function(h) CStr(log.grvDanhSach.GetRowCellValue(h, "Noi_dung"))))
+                End Using
             End Using
             Assert.Equal(12, seen.Count)
         Finally
@@ -728,6 +732,7 @@ Public Class PlanTests
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Noi_dung LIKE N'%Môn sao chép tiến độ%'")
             DeleteTermPlan(namHoc)
         End Try
     End Sub
