@@ -589,6 +589,44 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' Choosing a class's subjects by hand: a curriculum subject ticked and moved to the term's list gets its plan with
+    ' the curriculum's periods, and the subject-plan screen lists it.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ChoosesAClassesSubjectFromItsCurriculum()
+        Const namHoc As String = "2026-2027"
+        NewTermPlan(namHoc)
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (NULL)")
+        Dim mons = {"CM-A", "CM-B"}.Select(Function(k) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & k & "', N'Môn " & k & "')")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, So_hoc_trinh) VALUES (" & idDt & ", " & mons(0) & ", 1, 30, 2), (" & idDt & ", " & mons(1) & ", 1, 45, 3)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'CM-LOP1', " & idDt & ", 26, 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & mons(0) & ", 1, N'" & namHoc & "', 30)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If Not TypeOf d Is frmKeHoachMonChiTietChonMonLop Then Return
+                                             Dim c = CType(d, frmKeHoachMonChiTietChonMonLop)
+                                             CType(c.grvViewCTDTChiTiet.DataSource, DataView).Cast(Of DataRowView).Single(Function(r) CInt(r("ID_mon")) = mons(1))("Chon") = True
+                                             c.btnThem.PerformClick()
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "CM-LOP1")
+                frm.barChonMon.PerformClick()
+                Assert.Equal({"CM-A", "CM-B"}, Enumerable.Range(0, view.DataRowCount).Where(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "CM-LOP1").Select(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu"))).OrderBy(Function(k) k))
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal("45,3", Connect.ExecuteScalar("SELECT CONCAT(Ly_thuyet, ',', So_hoc_trinh) FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop & " AND ID_mon = " & mons(1)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Choosing subjects automatically for the chosen classes: the class's curriculum subjects of this term (counted from
     ' its intake year) not yet planned are added with the curriculum's periods; then the focused one is deleted.
     <Fact>

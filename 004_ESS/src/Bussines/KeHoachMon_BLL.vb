@@ -44,16 +44,20 @@ Namespace ESS.Bussines
         End Function
 
         ' The curriculum subjects of the class (its ID_dt), with the term they belong to; the curriculum sets no group count (So_top).
+        ' Same columns, in the same order, as KeHoachMonTrongKyDaChon: the subject-choice dialog moves rows between the two by ItemArray.
         Public Function ChuongtrinhDaotaoLop(ID_lop As Integer) As DataTable
-            Return Q("SELECT ct.ID_mon, m.Ky_hieu, m.Ten_mon, ct.Ky_thu, ct.So_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Bai_tap, ct.Bai_tap_lon, ct.Thuc_tap, ct.Tu_chon, ct.Tu_hoc, " &
-                     "ct.Thao_luan, ct.Thi_nghiem, ct.Tich_hop, ct.Kiem_tra, ct.STT_mon, m.ID_bm, CAST(NULL AS INT) AS So_top FROM STU_Lop l JOIN PLAN_ChuongTrinhDaoTaoChiTiet ct ON ct.ID_dt = l.ID_dt " &
+            Return Q("SELECT CAST(0 AS BIT) AS Chon, CAST(NULL AS INT) AS ID_kh_mon, l.ID_lop, ct.ID_mon, m.Ky_hieu, m.Ten_mon, ct.STT_mon, ct.So_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, " &
+                     "ct.Bai_tap, ct.Bai_tap_lon, ct.Thuc_tap, CAST(NULL AS INT) AS So_lop_LT, CAST(NULL AS INT) AS So_top, ct.Tu_chon, ct.Tu_hoc, ct.Thao_luan, ct.Thi_nghiem, ct.Tich_hop, ct.Kiem_tra, " &
+                     "ct.Ky_thu, ct.Kien_thuc, m.ID_bm FROM STU_Lop l JOIN PLAN_ChuongTrinhDaoTaoChiTiet ct ON ct.ID_dt = l.ID_dt " &
                      "JOIN dmMonHoc m ON m.ID_mon = ct.ID_mon WHERE l.ID_lop = @l ORDER BY ct.Ky_thu, ct.STT_mon, m.Ten_mon", P("@l", ID_lop))
         End Function
 
         ' The subjects already planned for the class in this term.
         Public Function KeHoachMonTrongKyDaChon(ID_lop As Integer) As DataTable
-            Return Q("SELECT km.ID_kh_mon, km.ID_lop, km.ID_mon, m.Ky_hieu, m.Ten_mon, km.STT_mon, km.So_hoc_trinh, km.Ly_thuyet, km.Thuc_hanh, km.Bai_tap, km.Bai_tap_lon, " &
-                     "km.Thuc_tap, km.So_top, km.So_lop_lt AS So_lop_LT FROM PLAN_KeHoachMon km JOIN dmMonHoc m ON m.ID_mon = km.ID_mon " &
+            Return Q("SELECT CAST(0 AS BIT) AS Chon, km.ID_kh_mon, km.ID_lop, km.ID_mon, m.Ky_hieu, m.Ten_mon, km.STT_mon, km.So_hoc_trinh, km.Ly_thuyet, km.Thuc_hanh, " &
+                     "km.Bai_tap, km.Bai_tap_lon, km.Thuc_tap, km.So_lop_lt AS So_lop_LT, km.So_top, CAST(NULL AS BIT) AS Tu_chon, CAST(NULL AS FLOAT) AS Tu_hoc, CAST(NULL AS FLOAT) AS Thao_luan, " &
+                     "CAST(NULL AS FLOAT) AS Thi_nghiem, CAST(NULL AS FLOAT) AS Tich_hop, CAST(NULL AS FLOAT) AS Kiem_tra, CAST(NULL AS INT) AS Ky_thu, CAST(NULL AS INT) AS Kien_thuc, m.ID_bm " &
+                     "FROM PLAN_KeHoachMon km JOIN dmMonHoc m ON m.ID_mon = km.ID_mon " &
                      "WHERE km.ID_lop = @l AND km.Hoc_ky = @Hoc_ky AND km.Nam_hoc = @Nam_hoc ORDER BY km.STT_mon, m.Ten_mon", P("@l", ID_lop), P("@Hoc_ky", mHoc_ky), P("@Nam_hoc", mNam_hoc))
         End Function
 
