@@ -332,4 +332,43 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
         End Try
     End Sub
+
+    ' A lecturer's subjects on the lecturer list: one ticked in the subject picker is added, then removed from the subject pane.
+    <Fact>
+    Public Sub GiaoVienList_GivesALecturerASubjectAndTakesItBack()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GM-M1', N'Môn của giảng viên')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'GM-CB1', N'GM-CB1', N'Giảng viên có môn', 1)")
+        Dim count = Function() CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'GM-CB1' AND ID_mon = " & idMon))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmGiaoVienList(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmBoMonChonMonHoc Then
+                                                           Dim g = d.Controls.OfType(Of DataGridView)().First()
+                                                           g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Ky_hieu").Value) = "GM-M1").Cells("Chon").Value = True
+                                                           d.Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of Button)().First(Function(b) b.Text = "Chọn").PerformClick()
+                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Yes") Then
+                                                           Press(d, "Yes")
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                Dim view = frm.grvDanhSachGiaoVien
+                Dim pick = Sub() view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ma_cb")) = "GM-CB1")
+                pick()
+                frm.btnThemMon.PerformClick()
+                Assert.Equal(1, count())
+                pick()
+                Assert.Equal({"Môn của giảng viên"}, Enumerable.Range(0, frm.grvDanhSachMon.DataRowCount).Select(Function(i) CStr(frm.grvDanhSachMon.GetRowCellValue(i, "Ten_mon"))))
+                frm.grvDanhSachMon.FocusedRowHandle = 0
+                frm.btnXoaMon.PerformClick()
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal(0, count())
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'GM-CB1'")
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'GM-CB1'")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+        End Try
+    End Sub
 End Class
