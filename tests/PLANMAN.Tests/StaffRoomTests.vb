@@ -371,4 +371,51 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
         End Try
     End Sub
+
+    ' At a school that signs in through SSO a lecturer added on the list gets his account on the sign-in server first, and
+    ' its id as his own (with his user and department link).
+    <Fact>
+    Public Sub GiaoVienList_AtAnSsoSchool_AddsTheLecturerUnderHisNewSsoAccount()
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn SSO')")
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim url = "http://127.0.0.1:" & CType(l.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        l.Stop()
+        Dim server As New SsoStandIn.SsoServer(url)
+        server.Start()
+        Dim school = mdlCommon.gMa_truong, link = API.SSO.mdlCommonSSO.LinkApiSSO
+        Try
+            Assert.True(Program.SignIn("admin"))
+            API.SSO.mdlCommonSSO.LinkApiSSO = url
+            mdlCommon.dicTruongSSO("SSOTHU") = New API.SSO.mdlCommonSSO.objSSO()
+            mdlCommon.gMa_truong = "SSOTHU"
+            Dim seen As New List(Of String)
+            Using frm As New frmGiaoVienList(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is frmGiaoVien Then Return
+                                                       Dim boxes = d.Controls.OfType(Of TextBox)().ToList()
+                                                       boxes(0).Text = "SSO-CB1"
+                                                       boxes(1).Text = "Giảng viên SSO"
+                                                       CType(d, frmGiaoVien).cmbBoMon.SelectedValue = idBm
+                                                       Press(d, "Lưu")
+                                                   End Sub)
+                frm.Show()
+                frm.btnThemGv.PerformClick()
+            End Using
+            Assert.Equal(2, seen.Count)
+            Dim id = CStr(Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_GiaoVien WHERE Ma_cb = N'SSO-CB1'"))
+            Assert.True(Guid.TryParse(id, Nothing))
+            Assert.Equal("SSO-CB1", Connect.ExecuteScalar("SELECT UserName FROM SYS_NguoiDung WHERE UserID = N'" & id & "'"))
+            Assert.Equal(idBm, CInt(Connect.ExecuteScalar("SELECT ID_bm FROM dmBoMonGiangVien WHERE ID_cb = N'" & id & "'")))
+        Finally
+            mdlCommon.gMa_truong = school
+            mdlCommon.dicTruongSSO.Remove("SSOTHU")
+            API.SSO.mdlCommonSSO.LinkApiSSO = link
+            server.Stop()
+            Connect.Execute("DELETE FROM SYS_NguoiDung WHERE UserName = N'SSO-CB1'")
+            Connect.Execute("DELETE FROM dmBoMonGiangVien WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE Ma_cb = N'SSO-CB1'")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+        End Try
+    End Sub
 End Class
