@@ -418,4 +418,42 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
         End Try
     End Sub
+
+    ' A room edited through its row's edit button keeps its new number.
+    <Fact>
+    Public Sub PhongHocDanhSach_EditsTheRoomOfTheRow()
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'PS-CS', N'Cơ sở sửa phòng')")
+        Dim idNha = NewId("INSERT INTO dmToaNha (ID_co_so, Ma_nha, Ten_nha) VALUES (" & idCs & ", N'PS-N', N'Nhà sửa')")
+        Dim idTang = NewId("INSERT INTO dmTang (Ma_tang, Ten_tang) VALUES (N'PS-T', N'Tầng sửa')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (ID_co_so, ID_nha, ID_tang, So_phong, Suc_chua) VALUES (" & idCs & ", " & idNha & ", " & idTang & ", N'PS-101', 40)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhongHocDanhSach(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is frmPhongHoc Then Return
+                                                       Dim boxes = d.Controls.OfType(Of TextBox)().ToList()
+                                                       boxes(0).Text = "PS-102"
+                                                       Press(d, "Lưu")
+                                                   End Sub)
+                frm.Show()
+                Dim tree = frm.TrvPhongHoc.trvPhong
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().SelectMany(Function(c) c.Nodes.Cast(Of TreeNode)()).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).
+                    Single(Function(t) CStr(t.Tag) = idCs & "#" & idNha & "#" & idTang)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = 0
+                view.FocusedColumn = frm.colSua
+                view.ShowEditor()
+                view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+                Assert.Equal("PS-102", view.GetRowCellValue(0, "So_phong"))
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal("PS-102", Connect.ExecuteScalar("SELECT So_phong FROM dmPhongHoc WHERE ID_phong = " & idPhong))
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmTang WHERE ID_TANG = " & idTang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & idNha)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+        End Try
+    End Sub
 End Class
