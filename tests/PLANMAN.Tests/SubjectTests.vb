@@ -175,4 +175,33 @@ Public Class SubjectTests
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
+
+    ' A curriculum design edited through its row's edit button keeps its new credit total.
+    <Fact>
+    Public Sub ThietKe_ChuongTrinhDaoTao_EditsADesign()
+        Dim idCn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh, Ma_chuyen_nganh) VALUES (N'CN sửa thiết kế', N'TS-CN') SELECT @@IDENTITY"))
+        Dim idDt = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_chuyen_nganh, So_ky_hoc, So_hoc_trinh, isThietKe) VALUES (" & idCn & ", 8, 90, 1) SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is frmThietKe_ChuongTrinhDaoTaoItem Then Return
+                                                       CType(d, frmThietKe_ChuongTrinhDaoTaoItem).nrSo_hoc_trinh.Value = 95
+                                                       CType(d, frmThietKe_ChuongTrinhDaoTaoItem).btnCatNhat.PerformClick()
+                                                   End Sub), frm As New frmThietKe_ChuongTrinhDaoTaoDanhSach()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_dt")) = idDt)
+                view.FocusedColumn = frm.GridColumn8
+                view.ShowEditor()
+                view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+                Assert.Equal(95, CInt(view.GetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_dt")) = idDt), "So_hoc_trinh")))
+            End Using
+            Assert.Equal(95, CInt(Connect.ExecuteScalar("SELECT So_hoc_trinh FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)))
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_ChuongTrinhDaoTao WHERE ID_chuyen_nganh = " & idCn)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+        End Try
+    End Sub
 End Class
