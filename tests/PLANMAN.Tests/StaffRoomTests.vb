@@ -456,4 +456,59 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
         End Try
     End Sub
+
+    ' Mono's save dialog: the file name typed into its name box, then Save.
+    Private Shared Sub SaveAs(f As Form, file As String)
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+        Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then Return
+        box.Text = file
+        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+    End Sub
+
+    ' A lecturer's total periods of the year, from the timetable (placed sessions) or from the subject plans,
+    ' listed and exported to Excel.
+    <Fact>
+    Public Sub ThongKeGioGiang_ListsALecturersPeriodsFromTheTimetableOrThePlans_AndExportsThem()
+        Const namHoc As String = "2066-2067"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn thống kê')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'TKG-CB1', N'TKG-CB1', N'Giảng viên thống kê', " & idBm & ", 1)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'TKG-LOP1', 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKG-M1', N'Môn thống kê')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 15, N'TKG-CB1')")
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, Ca_hoc) VALUES (" & idKhMon & ", " & plan(1) & ", 2, 1, 3, N'TKG-CB1', 0), (" & idKhMon & ", " & plan(2) & ", 2, 1, 3, N'TKG-CB1', 0)")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "TKG-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen, Sub(d) SaveAs(d, file)), frm As New frmThongKeGioGiang()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = plan(0)
+                frm.cmbID_bm.SelectedValue = idBm
+                Dim periods = Function(opt As RadioButton)
+                                  opt.Checked = True
+                                  frm.cmdThongKe.PerformClick()
+                                  Return CType(frm.grdViewKetQua.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Ho_ten")) & ":" & CInt(r("Tongso_tiet"))).ToList()
+                              End Function
+                Assert.Equal({"Giảng viên thống kê:45"}, periods(frm.optKe_hoach))
+                Assert.Equal({"Giảng viên thống kê:6"}, periods(frm.optTKB))
+                frm.cmdExcel.PerformClick()
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim texts = pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text).ToList()
+                Assert.Contains("Giảng viên thống kê", texts)
+                Assert.Contains("6", texts)
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'TKG-CB1'")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class

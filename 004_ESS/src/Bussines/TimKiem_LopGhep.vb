@@ -82,19 +82,19 @@ End Namespace
 
 Namespace ESS.Bussines
     Partial Public Class TimKiemThongKeTKB_BLL
-        ' Teaching periods per lecturer and subject placed in the weekly timetable (b = the week; filters from the screen: Nam_hoc, ID_bm, l.*, Tuan_thu, b.Tu_ngay).
+        ' Teaching periods per lecturer (Tongso_tiet, as the screen lists them) placed in the weekly timetable (b = the week; filters from the screen: Nam_hoc, ID_bm, l.*, Tuan_thu, b.Tu_ngay).
         Public Function ThongKeGioGiangTKB(where As String) As DataTable
-            Return ESSConnect.Connect.SelectTable("SELECT gv.ID_cb, gv.Ma_cb, gv.Ho_ten, l.Ten_lop, m.Ky_hieu, m.Ten_mon, SUM(sk.So_tiet) AS So_tiet FROM PLAN_Sukiens sk " &
+            Return ESSConnect.Connect.SelectTable("SELECT gv.ID_cb, gv.Ma_cb, gv.Ho_ten, gv.Ngay_sinh, SUM(sk.So_tiet) AS Tongso_tiet FROM PLAN_Sukiens sk " &
                 "JOIN PLAN_KeHoachTuan b ON b.ID_kh_tuan = sk.ID_kh_tuan JOIN PLAN_KeHoachNam n ON n.ID_kh = b.ID_kh JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon " &
                 "JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon JOIN PLAN_GiaoVien gv ON gv.ID_cb = sk.ID_cb " &
-                "WHERE sk.Thu >= 0 AND " & where.Replace("Nam_hoc=", "n.Nam_hoc=").Replace("ID_bm=", "gv.ID_bm=") & " GROUP BY gv.ID_cb, gv.Ma_cb, gv.Ho_ten, l.Ten_lop, m.Ky_hieu, m.Ten_mon ORDER BY gv.Ho_ten, l.Ten_lop")
+                "WHERE sk.Thu >= 0 AND " & where.Replace("Nam_hoc=", "n.Nam_hoc=").Replace("ID_bm=", "gv.ID_bm=") & " GROUP BY gv.ID_cb, gv.Ma_cb, gv.Ho_ten, gv.Ngay_sinh ORDER BY gv.Ho_ten")
         End Function
 
-        ' The same from the subject plans (lecturer of PLAN_KeHoachMon, its theory + practice periods).
+        ' The same from the subject plans (lecturer of PLAN_KeHoachMon, their theory + practice periods).
         Public Function ThongKeGioGiangKeHoach(where As String) As DataTable
-            Return ESSConnect.Connect.SelectTable("SELECT gv.ID_cb, gv.Ma_cb, gv.Ho_ten, l.Ten_lop, m.Ky_hieu, m.Ten_mon, ISNULL(km.Ly_thuyet,0) + ISNULL(km.Thuc_hanh,0) AS So_tiet FROM PLAN_KeHoachMon km " &
+            Return ESSConnect.Connect.SelectTable("SELECT gv.ID_cb, gv.Ma_cb, gv.Ho_ten, gv.Ngay_sinh, SUM(ISNULL(km.Ly_thuyet,0) + ISNULL(km.Thuc_hanh,0)) AS Tongso_tiet FROM PLAN_KeHoachMon km " &
                 "JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon JOIN PLAN_GiaoVien gv ON gv.ID_cb = km.ID_cb " &
-                "WHERE " & where.Replace("Nam_hoc=", "km.Nam_hoc=").Replace("ID_bm=", "gv.ID_bm=").Replace("Hoc_ky=", "km.Hoc_ky=") & " ORDER BY gv.Ho_ten, l.Ten_lop")
+                "WHERE " & where.Replace("Nam_hoc=", "km.Nam_hoc=").Replace("ID_bm=", "gv.ID_bm=").Replace("Hoc_ky=", "km.Hoc_ky=") & " GROUP BY gv.ID_cb, gv.Ma_cb, gv.Ho_ten, gv.Ngay_sinh ORDER BY gv.Ho_ten")
         End Function
 
         ' Per lecturer of a department (0 = all): total periods of the term's credit-class sessions (weeks x periods) and the converted total (x subject coefficient).
