@@ -343,4 +343,52 @@ Public Class ScheduleScreenTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' On the scope tab, a class that studies the subject this term is opened to the focused credit class (open to none: "0"),
+    ' then taken out again.
+    <Fact>
+    Public Sub PhanQuanLyDieuPhoiMon_OpensTheCreditClassToAClassAndClosesItAgain()
+        Dim y = Date.Today.Year + 1, nh = y & "-" & (y + 1)
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & nh & "', 1, '" & y & "-09-01', '" & y & "-12-31')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'PV-M1', N'Môn phạm vi')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (Ghi_chu) VALUES (N'CTĐT phạm vi')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 3)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Nien_khoa, ID_dt, Ra_truong) VALUES (N'PV-LOP1', " & y & ", N'" & y & "-" & (y + 4) & "', " & idDt & ", 0)")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, He_so) VALUES (" & ky & ", " & idMon & ", 3, 1)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, ID_lops, Huy_lop) VALUES (" & monTc & ", N'PV-M1-01', 1, N'0', 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 2, 0, 3, 1, 10)")
+        Dim scope = Function() Connect.SelectTable("SELECT ID_lops, ID_dts FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc).Rows(0).ItemArray.Select(Function(v) Convert.ToString(v)).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer = PlanTests.OnModal(New List(Of String)), frm As New frmPhanQuanLyDieuPhoiMon_LopTinChi()
+                frm.Show()
+                frm.cmbHocKy.SelectedValue = 1
+                frm.cmbNamHoc.SelectedValue = y
+                frm.cmbDot.SelectedValue = ky
+                frm.btnReload.PerformClick()
+                frm.tabGiaoVien.SelectedPage = frm.tab_phamvi
+                frm.bgrvDanhSach.FocusedRowHandle = 0
+                Dim press = Sub(view As DevExpress.XtraGrid.Views.Grid.GridView, column As DevExpress.XtraGrid.Columns.GridColumn)
+                                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "PV-LOP1")
+                                view.FocusedColumn = column
+                                view.ShowEditor()
+                                Dim edit = CType(view.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+                                edit.PerformButtonClick(edit.Properties.Buttons(0))
+                            End Sub
+                press(frm.grvDaoTaoChuaChon, frm.GridColumn27)
+                Assert.Equal({"0," & idLop, CStr(idDt)}, scope())
+                press(frm.grvDaoTao, frm.GridColumn15)
+                Assert.Equal({"0", ""}, scope())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
 End Class
