@@ -337,10 +337,10 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
 
     Private Sub bgrvDanhSach_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles bgrvDanhSach.KeyDown
         Try
-            ' Delete clears the coordinator only when the focused column is Ho_ten or Ma_cb. It
+            ' Delete clears the coordinator only when the focused column is his name or Ma_cb. It
             ' writes 0 and an empty name, and 0 is the same value Save writes for a class with no
             ' coordinator.
-            If e.KeyCode = Keys.Delete And (bgrvDanhSach.FocusedColumn.FieldName = "Ho_ten" Or bgrvDanhSach.FocusedColumn.FieldName = "Ma_cb") Then
+            If e.KeyCode = Keys.Delete And (bgrvDanhSach.FocusedColumn.FieldName = "Ho_ten_DieuPhoiMon" Or bgrvDanhSach.FocusedColumn.FieldName = "Ma_cb") Then
 
                 bgrvDanhSach.SetFocusedRowCellValue("Changed", True)
                 bgrvDanhSach.SetFocusedRowCellValue("ID_CB_DieuPhoiMon", 0)

@@ -72,7 +72,8 @@ Public Class ScheduleScreenTests
         End Try
     End Sub
 
-    ' The user drops a lecturer on a credit class of the round: Save makes him the class's subject coordinator.
+    ' The user drops a lecturer on a credit class of the round: Save makes him the class's subject coordinator; Delete on
+    ' his cell and Save take him away.
     <Fact>
     Public Sub PhanQuanLyDieuPhoiMon_SavesTheLecturerDroppedOnAClassAsItsCoordinator()
         Dim y = Date.Today.Year + 2, nh = y & "-" & (y + 1)
@@ -101,9 +102,15 @@ Public Class ScheduleScreenTests
                 Assert.Equal("Giảng viên điều phối", view.GetRowCellValue(0, "Ho_ten_DieuPhoiMon"))
                 frm.btnSave.PerformClick()
                 Assert.Equal("Giảng viên điều phối", view.GetRowCellValue(0, "Ho_ten_DieuPhoiMon"))
+                Assert.Equal("990101", Connect.ExecuteScalar("SELECT ID_CB_dieuphoimon FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc))
+                ' Delete on the coordinator's cell takes him away
+                view.FocusedRowHandle = 0
+                view.FocusedColumn = frm.colGiaoVien1
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach.Controls.OfType(Of DataGridView)().First(), {New KeyEventArgs(Keys.Delete)})
+                frm.btnSave.PerformClick()
             End Using
-            Assert.Single(seen)
-            Assert.Equal("990101", Connect.ExecuteScalar("SELECT ID_CB_dieuphoimon FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc))
+            Assert.Equal(2, seen.Count)
+            Assert.Equal("0", Connect.ExecuteScalar("SELECT ID_CB_dieuphoimon FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc))
         Finally
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'990101'")
             Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
