@@ -36,7 +36,7 @@ Public Class SubjectTests
     End Sub
 
     <Fact>
-    Public Sub LopList_DeletesAClass_AndGraduatesTheListedOnes()
+    Public Sub LopList_DeletesAClass_AndGraduatesTheListedOnes_AndTakesThemBack()
         Dim idHe = CInt(Connect.ExecuteScalar("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ lớp thử') SELECT @@IDENTITY"))
         Dim idCn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN lớp thử') SELECT @@IDENTITY"))
         Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, ID_khoa, Ra_truong, So_sv) VALUES (N'LL-A', " & idHe & ", 77, " & idCn & ", 0, 0, 0), (N'LL-B', " & idHe & ", 77, " & idCn & ", 0, 0, 0)")
@@ -55,10 +55,16 @@ Public Class SubjectTests
                 Assert.Equal({"LL-B"}, listed())
                 frm.cmdOut.PerformClick()
                 Assert.Empty(listed())
+                Assert.True(CBool(Connect.ExecuteScalar("SELECT Ra_truong FROM STU_Lop WHERE Ten_lop = N'LL-B'")))
+                ' among the graduated classes, the listed ones are taken back into the school
+                frm.chkRa_truong.Checked = True
+                tree.SelectedNode = FindNode(tree.Nodes, "LL-B").Parent
+                Assert.Equal({"LL-B"}, listed())
+                frm.cmdIn.PerformClick()
             End Using
-            Assert.Equal(3, seen.Count)
+            Assert.Equal(4, seen.Count)
             Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM STU_Lop WHERE Ten_lop IN (N'LL-A', N'LL-B')")))
-            Assert.True(CBool(Connect.ExecuteScalar("SELECT Ra_truong FROM STU_Lop WHERE Ten_lop = N'LL-B'")))
+            Assert.False(CBool(Connect.ExecuteScalar("SELECT Ra_truong FROM STU_Lop WHERE Ten_lop = N'LL-B'")))
         Finally
             Connect.Execute("DELETE FROM STU_Lop WHERE Ten_lop IN (N'LL-A', N'LL-B')")
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
@@ -202,6 +208,54 @@ Public Class SubjectTests
         Finally
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_chuyen_nganh = " & idCn)
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+        End Try
+    End Sub
+
+    ' A class added through the class dialog is listed under its specialisation; edited there, it keeps its new name.
+    <Fact>
+    Public Sub LopList_AddsAClassAndEditsIt()
+        Dim id = Function(sql As String) CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+        Dim idHe = id("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ thêm lớp')")
+        Dim idKhoa = id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa thêm lớp')")
+        Dim idNganh = id("INSERT INTO dmNganh (Ten_nganh) VALUES (N'Ngành thêm lớp')")
+        Dim idCn = id("INSERT INTO dmChuyenNganh (ID_nganh, Chuyen_nganh) VALUES (" & idNganh & ", N'CN thêm lớp')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Dim name = "LA-1"
+            Using frm As New frmLopList(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim lop = TryCast(d, frmLop)
+                                                       If lop Is Nothing Then Return
+                                                       lop.cmbID_he.SelectedValue = idHe
+                                                       lop.cmbID_khoa.SelectedValue = idKhoa
+                                                       lop.cmbID_nganh.SelectedValue = idNganh
+                                                       lop.cmbID_chuyen_nganh.SelectedValue = idCn
+                                                       lop.txtKhoa_hoc.Text = "78"
+                                                       lop.txtTen_lop.Text = name
+                                                       lop.cmdSave.PerformClick()
+                                                   End Sub)
+                frm.Show()
+                frm.cmdAdd.PerformClick()
+                Dim tree = frm.TreeViewChuyenNganh.trvLop
+                tree.SelectedNode = FindNode(tree.Nodes, "LA-1").Parent
+                Dim listed = Function() CType(frm.grdViewLop.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Ten_lop"))).ToList()
+                Assert.Equal({"LA-1"}, listed())
+                frm.grdViewLop.CurrentCell = frm.grdViewLop.Rows(0).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                name = "LA-2"
+                frm.cmdEdit.PerformClick()
+                tree.SelectedNode = FindNode(tree.Nodes, "LA-2").Parent
+                Assert.Equal({"LA-2"}, listed())
+            End Using
+            Assert.Equal(4, seen.Count)
+            Dim row = Connect.SelectTable("SELECT ID_he, ID_khoa, ID_chuyen_nganh, Khoa_hoc FROM STU_Lop WHERE Ten_lop = N'LA-2'").Rows(0)
+            Assert.Equal({idHe, idKhoa, idCn, 78}, row.ItemArray.Select(Function(v) CInt(v)))
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE Ten_lop IN (N'LA-1', N'LA-2')")
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmNganh WHERE ID_nganh = " & idNganh)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
 End Class
