@@ -398,4 +398,34 @@ Public Class ScheduleScreenTests
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
     End Sub
+
+    ' The whole school's calendar: an event deleted by one of its periods goes, a class's event of that day stays.
+    <Fact>
+    Public Sub LichNgoaiKhoaTruong_DeletesTheSchoolsEventOfTheSelectedCell()
+        Dim ids = TimetableGridTests.MakePlan()
+        Connect.Execute("INSERT INTO PLAN_SuKienKhacTinChi_TC (ID_kh, Tuan_thu, Ngay, Tu_tiet, Den_tiet, Noi_dung) VALUES (" & ids(0) & ", 1, '2091-09-04', 0, 2, N'Khai giảng')")
+        Connect.Execute("INSERT INTO PLAN_SuKienKhacLopTinChi_TC (ID_lop, ID_kh, Tuan_thu, Ngay, Tu_tiet, Den_tiet, Noi_dung) VALUES (" & ids(4) & ", " & ids(0) & ", 1, '2091-09-04', 0, 2, N'Của lớp')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmLichNgoaiKhoaTruong()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbNam_hoc.SelectedValue = ids(0)
+                Dim fg = frm.fg, w1 = fg.Cols.IndexOf("T." & ids(1))
+                Dim r = Enumerable.Range(4, fg.Rows.Count - 4).First(Function(i) CInt(fg(i, "Thu")) = 3 AndAlso CInt(fg(i, "Tiet")) = 2)
+                Assert.Equal(CObj("Khai giảng"), fg(r, w1))
+                fg.Select(r, w1)
+                Using answer As New Dialogs("Yes")
+                    frm.cmdDelete.PerformClick()
+                End Using
+                Assert.Equal(DBNull.Value, fg(r, w1))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SuKienKhacTinChi_TC WHERE ID_kh = " & ids(0))))
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_kh = " & ids(0))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SuKienKhacTinChi_TC WHERE ID_kh = " & ids(0))
+            Connect.Execute("DELETE FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_kh = " & ids(0))
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
