@@ -428,4 +428,101 @@ Public Class ScheduleScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
+    ' A week's symbol removed from the selected cell of a class is gone from the plan once saved.
+    <Fact>
+    Public Sub LapKeHoachNam_DeletesTheSymbolOfTheSelectedWeek()
+        Const namHoc As String = "2065-2066"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'§', N'Xoá thử')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'KHN-XOA1', 65, 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(1) & ", " & idKyHieu & "), (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmKeHoachNamOpen_New Then
+                                                           CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
+                                                           CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
+                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = "Yes") Then
+                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KHN-XOA1")
+                view.ClearSelection()
+                view.SelectCell(h, view.Columns("T." & plan(2)))
+                frm.cmdDelete.PerformClick()
+                frm.btnCapNhat.PerformClick()
+                Assert.Equal("", Convert.ToString(view.GetRowCellValue(h, "T." & plan(2))))
+                Assert.Equal("§", view.GetRowCellValue(h, "T." & plan(1)))
+            End Using
+            Assert.Equal({plan(1)}, Connect.SelectTable("SELECT ID_kh_tuan FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Answers Mono's file dialog (the name typed in its name box, then Save or Open) and the input box (the text, then OK).
+    Private Shared Function FillIn(f As Form, text As String) As Boolean
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+        Dim box As Control = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then box = all.OfType(Of TextBox)().FirstOrDefault()
+        Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) {"Save", "Open", "OK"}.Contains(b.Text.Replace("&", "")))
+        If box Is Nothing OrElse ok Is Nothing Then Return False
+        box.Text = text
+        ok.PerformClick()
+        Return True
+    End Function
+
+    ' The year plan exported to Excel and imported back: the imported file gives the class its weeks' symbols again.
+    <Fact>
+    Public Sub LapKeHoachNam_ExportsThePlanAndImportsItBack()
+        Const namHoc As String = "2064-2065"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'¶', N'Nhập thử')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'KHN-XNK1', 64, 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "KHN-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim weeks = Function() Connect.SelectTable("SELECT ID_kh_tuan, ID_ky_hieu FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToList()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmKeHoachNamOpen_New Then
+                                                           CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
+                                                           CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
+                                                       ElseIf TypeOf d Is frmImport Then
+                                                           CType(d, frmImport).btnImport.PerformClick()
+                                                           CType(d, frmImport).cmbChonFile.SelectedIndex = 0
+                                                           CType(d, frmImport).btnDong_bo.PerformClick()
+                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = "Yes") Then
+                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                                       ElseIf Not FillIn(d, file) Then
+                                                           FillIn(d, namHoc)
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                frm.btnExport.PerformClick()
+                Assert.True(IO.File.Exists(file))
+                Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+                frm.btnImport.PerformClick()
+            End Using
+            Assert.Equal({plan(2) & ":" & idKyHieu}, weeks())
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
