@@ -525,4 +525,47 @@ Public Class ScheduleScreenTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' The year plan by system in Excel: a sheet per system, its classes with their size and week symbols.
+    <Fact>
+    Public Sub LapKeHoachNam_WritesThePlanBySystemToExcel()
+        Const namHoc As String = "2063-2064"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'µ', N'Xuất thử')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'KHX', N'Hệ xuất kế hoạch')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Nien_khoa, So_sv, Ra_truong) VALUES (N'KHN-XL1', " & idHe & ", 63, N'2062-2066', 30, 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "KHN-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      If TypeOf d Is frmKeHoachNamOpen_New Then
+                                                                          CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
+                                                                          CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
+                                                                      Else
+                                                                          FillIn(d, file)
+                                                                      End If
+                                                                  End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                Dim view = frm.grvDanhSach
+                view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KHN-XL1"), "Chon", True)
+                frm.btnInKeHoachTheoHe.PerformClick()
+            End Using
+            Dim bySystem = New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file)).Workbook.Worksheets(1)
+            Assert.Equal("Hệ xuất kế hoạch", bySystem.Name)
+            Dim cells = bySystem.Cells.Select(Function(c) c.Text).ToList()
+            Assert.Contains("KHN-XL1", cells)
+            Assert.Contains("30", cells)
+            Assert.Contains("µ", cells)
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
