@@ -260,7 +260,7 @@ Public Class StaffRoomTests
         End Try
     End Sub
 
-    ' The search of the year-plan timetable: in a chosen week, the lecturers who teach and those who are free.
+    ' The search of the year-plan timetable: in a chosen week, the lecturers who teach and those who are free (exported to Excel).
     <Fact>
     Public Sub TimKiem_FindsTheBusyAndTheFreeLecturersOfAWeek()
         Const namHoc As String = "2082-2083"
@@ -270,10 +270,11 @@ Public Class StaffRoomTests
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "')")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TK-CB1', N'TK-CB1', N'Giảng viên bận', 1), (N'TK-CB2', N'TK-CB2', N'Giảng viên rỗi', 1)")
         Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, Ca_hoc) VALUES (" & idKhMon & ", " & plan(1) & ", 2, 1, 3, N'TK-CB1', 0)")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "TK-" & Guid.NewGuid().ToString("N") & ".xlsx")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
-            Using answer = PlanTests.OnModal(seen), frm As New frmTimKiem()
+            Using answer = PlanTests.OnModal(seen, Sub(d) SaveAs(d, file)), frm As New frmTimKiem()
                 frm.Show()
                 frm.cmbNam_hoc.SelectedValue = plan(0)
                 frm.cmbHoc_ky.SelectedIndex = 0
@@ -287,9 +288,14 @@ Public Class StaffRoomTests
                 Dim free = found(frm.optGiao_vien_roi)
                 Assert.Contains("Giảng viên rỗi", free)
                 Assert.DoesNotContain("Giảng viên bận", free)
+                frm.cmdExcel.PerformClick()
             End Using
-            Assert.Empty(seen)
+            Assert.Equal(2, seen.Count)
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Assert.Contains("Giảng viên rỗi", pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text))
+            End Using
         Finally
+            IO.File.Delete(file)
             Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_mon = " & idKhMon)
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb IN (N'TK-CB1', N'TK-CB2')")
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
