@@ -229,7 +229,7 @@ Public Class ScheduleScreenTests
     End Sub
 
     ' A department with a subject of practice weeks but no placement yet has its row; the user places the class from the
-    ' chosen week through the placement dialog, and Save keeps the placement.
+    ' chosen week through the placement dialog, Save keeps the placement and the grid goes to Excel.
     <Fact>
     Public Sub LapKeHoachThucTapLamSang_PlacesAClassOfTheDepartmentFromTheChosenWeek()
         Const namHoc As String = "2071-2072"
@@ -238,6 +238,7 @@ Public Class ScheduleScreenTests
         Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'XL-LOP1', 0)")
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XL-M1', N'Môn xếp lâm sàng', " & idBm & ")")
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_tap) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 1)")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "LS-" & Guid.NewGuid().ToString("N") & ".xlsx")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
@@ -249,6 +250,8 @@ Public Class ScheduleScreenTests
                                                            Dim g = CType(d, frmLapKeHoachThucTapLamSangXepLop).grdViewMonLamSang
                                                            g.CurrentCell = g.Rows(0).Cells(0)
                                                            CType(d, frmLapKeHoachThucTapLamSangXepLop).cmdSave.PerformClick()
+                                                       Else
+                                                           FillIn(d, file)
                                                        End If
                                                    End Sub), frm As New frmLapKeHoachThucTapLamSangList()
                 frm.Show()
@@ -259,12 +262,17 @@ Public Class ScheduleScreenTests
                 frm.cmdKeHoach.PerformClick()
                 Assert.Equal("XL-LOP1", Convert.ToString(fg(r, "T." & plan(2))))
                 frm.cmdSave.PerformClick()
+                frm.cmdExcel.PerformClick()
             End Using
-            Assert.Equal(3, seen.Count)
-            Assert.Contains("Đã lưu xong kế hoạch lâm sàng", seen.Last())
+            Assert.Equal(5, seen.Count)
+            Assert.Contains("Đã lưu xong kế hoạch lâm sàng", seen(2))
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Assert.Contains("XL-LOP1", pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text))
+            End Using
             Dim ls = Connect.SelectTable("SELECT ID_bm, Nhom, Tu_tuan, Den_tuan FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)
             Assert.Equal({idBm, 1, 2, 2}, ls.Rows(0).ItemArray.Select(Function(v) CInt(v)))
         Finally
+            IO.File.Delete(file)
             Connect.Execute("DELETE FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
