@@ -258,4 +258,34 @@ Public Class SubjectTests
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
+
+    ' The subject import's template: a workbook with the template sheet first and the subjects the catalogue holds.
+    <Fact>
+    Public Sub ImportMonHoc_WritesTheTemplateWithTheSubjectCatalogue()
+        Connect.Execute("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'MAU-01', N'Môn trong mẫu')")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "mau_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmImportMonHoc(),
+                  answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      Dim all = d.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+                                                                      Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                                                      If box Is Nothing Then Return
+                                                                      box.Text = file
+                                                                      all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                                                                  End Sub)
+                frm.Show()
+                frm.btnTai.PerformClick()
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim sheets = pkg.Workbook.Worksheets
+                Assert.Equal({"Template import môn học", "Danh mục môn học"}, {sheets(1).Name, sheets(2).Name})
+                Assert.Contains("Ky_hieu", sheets(1).Cells.Select(Function(c) c.Text))
+                Assert.Contains("Môn trong mẫu", sheets(2).Cells.Select(Function(c) c.Text))
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE Ky_hieu = N'MAU-01'")
+        End Try
+    End Sub
 End Class
