@@ -576,4 +576,30 @@ Public Class ScheduleScreenTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' A symbol added in the plan's symbol catalogue is saved and shown in the screen's symbol legend.
+    <Fact>
+    Public Sub LapKeHoachNam_AddsASymbolThroughItsCatalogue()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is lorlaVia_DMKeHoach_KyHieu Then Return
+                                                       Dim g = d.Controls.OfType(Of DataGridView)().First()
+                                                       Dim t = CType(g.DataSource, DataTable)
+                                                       t.Rows.Add(DBNull.Value, "Ω", "Ký hiệu thêm thử", DBNull.Value, Color.Red.ToArgb(), Color.White.ToArgb())
+                                                       d.Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of Button)().First(Function(b) b.Text = "Lưu").PerformClick()
+                                                   End Sub)
+                frm.Show()
+                frm.btnQuanLyKyHieu.PerformClick()
+                Dim legend = CType(frm.grcKyHieu.DataSource, DataTable)
+                Assert.Contains(legend.Rows.Cast(Of DataRow)().SelectMany(Function(r) r.ItemArray), Function(v) Convert.ToString(v) = "Ký hiệu thêm thử")
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal("Ký hiệu thêm thử", Connect.ExecuteScalar("SELECT Ten_ky_hieu FROM dmKeHoachKyHieu WHERE Ky_hieu = N'Ω'"))
+        Finally
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE Ky_hieu = N'Ω'")
+        End Try
+    End Sub
 End Class
