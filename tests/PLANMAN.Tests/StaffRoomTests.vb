@@ -517,4 +517,31 @@ Public Class StaffRoomTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' The user's column settings of the room list: a column hidden and renamed in the settings dialog is hidden for him.
+    <Fact>
+    Public Sub PhongHocDanhSach_HidesAndRenamesAColumnThroughTheUsersSettings()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhongHocDanhSach(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is frmThietLapThongTinFieldName Then Return
+                                                       Dim v = CType(d, frmThietLapThongTinFieldName).grvDanhSach
+                                                       Dim h = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "FieldName")) = "Suc_chua")
+                                                       v.SetRowCellValue(h, "Caption", "Sức chứa tối đa")
+                                                       v.SetRowCellValue(h, "isActive", False)
+                                                       CType(d, frmThietLapThongTinFieldName).btnLuu.PerformClick()
+                                                   End Sub)
+                frm.Show()
+                frm.btnCaiDatTruongSuDung.PerformClick()
+                Dim col = frm.grvDanhSach.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Single(Function(c) c.FieldName = "Suc_chua")
+                Assert.Equal({"Sức chứa tối đa", "False"}, {col.Caption, col.Visible.ToString()})
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.False(CBool(Connect.ExecuteScalar("SELECT isActive FROM dmPhongHocFieldName WHERE FieldName = N'Suc_chua' AND UserID = N'" & mdlCommon.gobjUser.UserID & "'")))
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHocFieldName WHERE UserID = N'" & mdlCommon.gobjUser.UserID & "'")
+        End Try
+    End Sub
 End Class
