@@ -544,4 +544,55 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM dmPhongHocFieldName WHERE UserID = N'" & mdlCommon.gobjUser.UserID & "'")
         End Try
     End Sub
+
+    ' Times a room is kept for its department: marked on the day-period grid of the scope dialog, for the focused room and
+    ' then for the ticked rooms, each kept as the room's next range with its (day, period) list.
+    <Fact>
+    Public Sub PhongHocDanhSach_KeepsTheRoomsMarkedTimesForItsDepartment()
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'PB-CS', N'Cơ sở phòng ban')")
+        Dim idNha = NewId("INSERT INTO dmToaNha (ID_co_so, Ma_nha, Ten_nha) VALUES (" & idCs & ", N'PB-N', N'Nhà phòng ban')")
+        Dim idTang = NewId("INSERT INTO dmTang (Ma_tang, Ten_tang) VALUES (N'PB-T', N'Tầng phòng ban')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (ID_co_so, ID_nha, ID_tang, So_phong, Suc_chua) VALUES (" & idCs & ", " & idNha & ", " & idTang & ", N'PB-101', 40)")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (0, N'Sáng')")
+        Dim idGio = NewId("INSERT INTO dmGioHoc (Ca, Tiet, Gio_bat_dau, Gio_ket_thuc) VALUES (0, 0, N'07:00', N'07:50')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), day = 1
+            Using frm As New frmPhongHocDanhSach(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is lorlaVia_XacDinhPhamVi Then Return
+                                                       Dim v = CType(d, lorlaVia_XacDinhPhamVi).grvDanhSach
+                                                       v.ClearSelection()
+                                                       v.SelectCell(0, v.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().First(Function(c) c.FieldName = "T." & day))
+                                                       GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(CType(d, lorlaVia_XacDinhPhamVi).grcDanhSach.Controls.OfType(Of DataGridView)().First(), {New KeyEventArgs(Keys.Enter)})
+                                                       CType(d, lorlaVia_XacDinhPhamVi).btnDuyet.PerformClick()
+                                                   End Sub)
+                frm.Show()
+                Dim tree = frm.TrvPhongHoc.trvPhong
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().SelectMany(Function(c) c.Nodes.Cast(Of TreeNode)()).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).
+                    Single(Function(t) CStr(t.Tag) = idCs & "#" & idNha & "#" & idTang)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = 0
+                view.FocusedColumn = frm.colDangKyPhongBan
+                view.ShowEditor()
+                Dim edit = CType(view.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+                edit.PerformButtonClick(edit.Properties.Buttons(0))
+                day = 3
+                view.SetRowCellValue(0, "Chon", True)
+                frm.btnDatLichKhoaPhong.PerformClick()
+            End Using
+            Assert.Equal(4, seen.Count)
+            Dim kept = Connect.SelectTable("SELECT TT, Json FROM ML_ThamSoPhongBans WHERE ID_phong = " & idPhong & " ORDER BY TT").Rows.Cast(Of DataRow)().
+                Select(Function(r) CInt(r(0)) & ":" & String.Join(",", Newtonsoft.Json.Linq.JArray.Parse(CStr(r(1))).Select(Function(x) CStr(x("Thu")) & "." & CStr(x("Tiet"))))).ToList()
+            Assert.Equal({"1:1.0", "2:3.0"}, kept)
+        Finally
+            Connect.Execute("DELETE FROM ML_ThamSoPhongBans WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmGioHoc WHERE ID = " & idGio)
+            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca = 0")
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmTang WHERE ID_TANG = " & idTang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & idNha)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+        End Try
+    End Sub
 End Class
