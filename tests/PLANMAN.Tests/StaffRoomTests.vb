@@ -595,4 +595,48 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
         End Try
     End Sub
+
+    ' The subjects a room is kept for: one dragged from the catalogue into the room's list is saved for the room.
+    <Fact>
+    Public Sub PhongHocDanhSach_KeepsTheRoomForTheSubjectsDraggedIntoItsList()
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'PM-CS', N'Cơ sở phòng môn')")
+        Dim idNha = NewId("INSERT INTO dmToaNha (ID_co_so, Ma_nha, Ten_nha) VALUES (" & idCs & ", N'PM-N', N'Nhà phòng môn')")
+        Dim idTang = NewId("INSERT INTO dmTang (Ma_tang, Ten_tang) VALUES (N'PM-T', N'Tầng phòng môn')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (ID_co_so, ID_nha, ID_tang, So_phong, Suc_chua) VALUES (" & idCs & ", " & idNha & ", " & idTang & ", N'PM-101', 40)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'PM-M1', N'Môn của phòng')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhongHocDanhSach(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim pick = TryCast(d, lorlaVia_ChonMonHocs)
+                                                       If pick Is Nothing Then Return
+                                                       Dim v = pick.grvDanhSachMon
+                                                       v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Ky_hieu")) = "PM-M1")
+                                                       GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pick.grcDanhSach,
+                                                           {New DragEventArgs(New DataObject(v.GetFocusedDataRow()), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+                                                       pick.btnDuyet.PerformClick()
+                                                   End Sub)
+                frm.Show()
+                Dim tree = frm.TrvPhongHoc.trvPhong
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().SelectMany(Function(c) c.Nodes.Cast(Of TreeNode)()).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).
+                    Single(Function(t) CStr(t.Tag) = idCs & "#" & idNha & "#" & idTang)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = 0
+                view.FocusedColumn = frm.colPhamViMon
+                view.ShowEditor()
+                Dim edit = CType(view.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+                edit.PerformButtonClick(edit.Properties.Buttons(0))
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal(idMon, CInt(Connect.ExecuteScalar("SELECT ID_mon FROM ML_ThamSoPhongHocMonHoc WHERE ID_phong = " & idPhong)))
+        Finally
+            Connect.Execute("DELETE FROM ML_ThamSoPhongHocMonHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmTang WHERE ID_TANG = " & idTang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & idNha)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+        End Try
+    End Sub
 End Class
