@@ -72,7 +72,8 @@ Public Class ScheduleScreenTests
         End Try
     End Sub
 
-    ' The user drops a lecturer on a credit class of the round: Save makes him the class's subject coordinator.
+    ' The user drops a lecturer on a credit class of the round: Save makes him the class's subject coordinator; Delete on
+    ' his cell and Save take him away.
     <Fact>
     Public Sub PhanQuanLyDieuPhoiMon_SavesTheLecturerDroppedOnAClassAsItsCoordinator()
         Dim y = Date.Today.Year + 2, nh = y & "-" & (y + 1)
@@ -101,9 +102,15 @@ Public Class ScheduleScreenTests
                 Assert.Equal("Giảng viên điều phối", view.GetRowCellValue(0, "Ho_ten_DieuPhoiMon"))
                 frm.btnSave.PerformClick()
                 Assert.Equal("Giảng viên điều phối", view.GetRowCellValue(0, "Ho_ten_DieuPhoiMon"))
+                Assert.Equal("990101", Connect.ExecuteScalar("SELECT ID_CB_dieuphoimon FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc))
+                ' Delete on the coordinator's cell takes him away
+                view.FocusedRowHandle = 0
+                view.FocusedColumn = frm.colGiaoVien1
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach.Controls.OfType(Of DataGridView)().First(), {New KeyEventArgs(Keys.Delete)})
+                frm.btnSave.PerformClick()
             End Using
-            Assert.Single(seen)
-            Assert.Equal("990101", Connect.ExecuteScalar("SELECT ID_CB_dieuphoimon FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc))
+            Assert.Equal(2, seen.Count)
+            Assert.Equal("0", Connect.ExecuteScalar("SELECT ID_CB_dieuphoimon FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc))
         Finally
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'990101'")
             Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
@@ -222,7 +229,7 @@ Public Class ScheduleScreenTests
     End Sub
 
     ' A department with a subject of practice weeks but no placement yet has its row; the user places the class from the
-    ' chosen week through the placement dialog, and Save keeps the placement.
+    ' chosen week through the placement dialog, Save keeps the placement and the grid goes to Excel.
     <Fact>
     Public Sub LapKeHoachThucTapLamSang_PlacesAClassOfTheDepartmentFromTheChosenWeek()
         Const namHoc As String = "2071-2072"
@@ -231,6 +238,7 @@ Public Class ScheduleScreenTests
         Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'XL-LOP1', 0)")
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XL-M1', N'Môn xếp lâm sàng', " & idBm & ")")
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_tap) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 1)")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "LS-" & Guid.NewGuid().ToString("N") & ".xlsx")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
@@ -242,6 +250,8 @@ Public Class ScheduleScreenTests
                                                            Dim g = CType(d, frmLapKeHoachThucTapLamSangXepLop).grdViewMonLamSang
                                                            g.CurrentCell = g.Rows(0).Cells(0)
                                                            CType(d, frmLapKeHoachThucTapLamSangXepLop).cmdSave.PerformClick()
+                                                       Else
+                                                           FillIn(d, file)
                                                        End If
                                                    End Sub), frm As New frmLapKeHoachThucTapLamSangList()
                 frm.Show()
@@ -252,12 +262,17 @@ Public Class ScheduleScreenTests
                 frm.cmdKeHoach.PerformClick()
                 Assert.Equal("XL-LOP1", Convert.ToString(fg(r, "T." & plan(2))))
                 frm.cmdSave.PerformClick()
+                frm.cmdExcel.PerformClick()
             End Using
-            Assert.Equal(3, seen.Count)
-            Assert.Contains("Đã lưu xong kế hoạch lâm sàng", seen.Last())
+            Assert.Equal(5, seen.Count)
+            Assert.Contains("Đã lưu xong kế hoạch lâm sàng", seen(2))
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Assert.Contains("XL-LOP1", pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text))
+            End Using
             Dim ls = Connect.SelectTable("SELECT ID_bm, Nhom, Tu_tuan, Den_tuan FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)
             Assert.Equal({idBm, 1, 2, 2}, ls.Rows(0).ItemArray.Select(Function(v) CInt(v)))
         Finally
+            IO.File.Delete(file)
             Connect.Execute("DELETE FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
@@ -341,6 +356,250 @@ Public Class ScheduleScreenTests
             Assert.Equal({1, 1, 2, 2, 3, 4}, terms.Rows.Cast(Of DataRow)().SelectMany(Function(r) r.ItemArray.Select(Function(v) CInt(v))))
         Finally
             PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' On the scope tab, a class that studies the subject this term is opened to the focused credit class (open to none: "0"),
+    ' then taken out again.
+    <Fact>
+    Public Sub PhanQuanLyDieuPhoiMon_OpensTheCreditClassToAClassAndClosesItAgain()
+        Dim y = Date.Today.Year + 1, nh = y & "-" & (y + 1)
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & nh & "', 1, '" & y & "-09-01', '" & y & "-12-31')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'PV-M1', N'Môn phạm vi')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (Ghi_chu) VALUES (N'CTĐT phạm vi')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 3)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Nien_khoa, ID_dt, Ra_truong) VALUES (N'PV-LOP1', " & y & ", N'" & y & "-" & (y + 4) & "', " & idDt & ", 0)")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, He_so) VALUES (" & ky & ", " & idMon & ", 3, 1)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, ID_lops, Huy_lop) VALUES (" & monTc & ", N'PV-M1-01', 1, N'0', 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 2, 0, 3, 1, 10)")
+        Dim scope = Function() Connect.SelectTable("SELECT ID_lops, ID_dts FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc).Rows(0).ItemArray.Select(Function(v) Convert.ToString(v)).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer = PlanTests.OnModal(New List(Of String)), frm As New frmPhanQuanLyDieuPhoiMon_LopTinChi()
+                frm.Show()
+                frm.cmbHocKy.SelectedValue = 1
+                frm.cmbNamHoc.SelectedValue = y
+                frm.cmbDot.SelectedValue = ky
+                frm.btnReload.PerformClick()
+                frm.tabGiaoVien.SelectedPage = frm.tab_phamvi
+                frm.bgrvDanhSach.FocusedRowHandle = 0
+                Dim press = Sub(view As DevExpress.XtraGrid.Views.Grid.GridView, column As DevExpress.XtraGrid.Columns.GridColumn)
+                                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "PV-LOP1")
+                                view.FocusedColumn = column
+                                view.ShowEditor()
+                                Dim edit = CType(view.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+                                edit.PerformButtonClick(edit.Properties.Buttons(0))
+                            End Sub
+                press(frm.grvDaoTaoChuaChon, frm.GridColumn27)
+                Assert.Equal({"0," & idLop, CStr(idDt)}, scope())
+                press(frm.grvDaoTao, frm.GridColumn15)
+                Assert.Equal({"0", ""}, scope())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
+
+    ' The whole school's calendar: an event deleted by one of its periods goes, a class's event of that day stays.
+    <Fact>
+    Public Sub LichNgoaiKhoaTruong_DeletesTheSchoolsEventOfTheSelectedCell()
+        Dim ids = TimetableGridTests.MakePlan()
+        Connect.Execute("INSERT INTO PLAN_SuKienKhacTinChi_TC (ID_kh, Tuan_thu, Ngay, Tu_tiet, Den_tiet, Noi_dung) VALUES (" & ids(0) & ", 1, '2091-09-04', 0, 2, N'Khai giảng')")
+        Connect.Execute("INSERT INTO PLAN_SuKienKhacLopTinChi_TC (ID_lop, ID_kh, Tuan_thu, Ngay, Tu_tiet, Den_tiet, Noi_dung) VALUES (" & ids(4) & ", " & ids(0) & ", 1, '2091-09-04', 0, 2, N'Của lớp')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmLichNgoaiKhoaTruong()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbNam_hoc.SelectedValue = ids(0)
+                Dim fg = frm.fg, w1 = fg.Cols.IndexOf("T." & ids(1))
+                Dim r = Enumerable.Range(4, fg.Rows.Count - 4).First(Function(i) CInt(fg(i, "Thu")) = 3 AndAlso CInt(fg(i, "Tiet")) = 2)
+                Assert.Equal(CObj("Khai giảng"), fg(r, w1))
+                fg.Select(r, w1)
+                Using answer As New Dialogs("Yes")
+                    frm.cmdDelete.PerformClick()
+                End Using
+                Assert.Equal(DBNull.Value, fg(r, w1))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SuKienKhacTinChi_TC WHERE ID_kh = " & ids(0))))
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_kh = " & ids(0))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SuKienKhacTinChi_TC WHERE ID_kh = " & ids(0))
+            Connect.Execute("DELETE FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_kh = " & ids(0))
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    ' A week's symbol removed from the selected cell of a class is gone from the plan once saved.
+    <Fact>
+    Public Sub LapKeHoachNam_DeletesTheSymbolOfTheSelectedWeek()
+        Const namHoc As String = "2065-2066"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'§', N'Xoá thử')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'KHN-XOA1', 65, 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(1) & ", " & idKyHieu & "), (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmKeHoachNamOpen_New Then
+                                                           CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
+                                                           CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
+                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = "Yes") Then
+                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KHN-XOA1")
+                view.ClearSelection()
+                view.SelectCell(h, view.Columns("T." & plan(2)))
+                frm.cmdDelete.PerformClick()
+                frm.btnCapNhat.PerformClick()
+                Assert.Equal("", Convert.ToString(view.GetRowCellValue(h, "T." & plan(2))))
+                Assert.Equal("§", view.GetRowCellValue(h, "T." & plan(1)))
+            End Using
+            Assert.Equal({plan(1)}, Connect.SelectTable("SELECT ID_kh_tuan FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Answers Mono's file dialog (the name typed in its name box, then Save or Open) and the input box (the text, then OK).
+    Private Shared Function FillIn(f As Form, text As String) As Boolean
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+        Dim box As Control = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then box = all.OfType(Of TextBox)().FirstOrDefault()
+        Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) {"Save", "Open", "OK"}.Contains(b.Text.Replace("&", "")))
+        If box Is Nothing OrElse ok Is Nothing Then Return False
+        box.Text = text
+        ok.PerformClick()
+        Return True
+    End Function
+
+    ' The year plan exported to Excel and imported back: the imported file gives the class its weeks' symbols again.
+    <Fact>
+    Public Sub LapKeHoachNam_ExportsThePlanAndImportsItBack()
+        Const namHoc As String = "2064-2065"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'¶', N'Nhập thử')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'KHN-XNK1', 64, 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "KHN-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim weeks = Function() Connect.SelectTable("SELECT ID_kh_tuan, ID_ky_hieu FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToList()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmKeHoachNamOpen_New Then
+                                                           CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
+                                                           CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
+                                                       ElseIf TypeOf d Is frmImport Then
+                                                           CType(d, frmImport).btnImport.PerformClick()
+                                                           CType(d, frmImport).cmbChonFile.SelectedIndex = 0
+                                                           CType(d, frmImport).btnDong_bo.PerformClick()
+                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = "Yes") Then
+                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                                       ElseIf Not FillIn(d, file) Then
+                                                           FillIn(d, namHoc)
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                frm.btnExport.PerformClick()
+                Assert.True(IO.File.Exists(file))
+                Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+                frm.btnImport.PerformClick()
+            End Using
+            Assert.Equal({plan(2) & ":" & idKyHieu}, weeks())
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' The year plan by system in Excel: a sheet per system, its classes with their size and week symbols.
+    <Fact>
+    Public Sub LapKeHoachNam_WritesThePlanBySystemToExcel()
+        Const namHoc As String = "2063-2064"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'µ', N'Xuất thử')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'KHX', N'Hệ xuất kế hoạch')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Nien_khoa, So_sv, Ra_truong) VALUES (N'KHN-XL1', " & idHe & ", 63, N'2062-2066', 30, 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "KHN-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      If TypeOf d Is frmKeHoachNamOpen_New Then
+                                                                          CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
+                                                                          CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
+                                                                      Else
+                                                                          FillIn(d, file)
+                                                                      End If
+                                                                  End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                Dim view = frm.grvDanhSach
+                view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KHN-XL1"), "Chon", True)
+                frm.btnInKeHoachTheoHe.PerformClick()
+            End Using
+            Dim bySystem = New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file)).Workbook.Worksheets(1)
+            Assert.Equal("Hệ xuất kế hoạch", bySystem.Name)
+            Dim cells = bySystem.Cells.Select(Function(c) c.Text).ToList()
+            Assert.Contains("KHN-XL1", cells)
+            Assert.Contains("30", cells)
+            Assert.Contains("µ", cells)
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' A symbol added in the plan's symbol catalogue is saved and shown in the screen's symbol legend.
+    <Fact>
+    Public Sub LapKeHoachNam_AddsASymbolThroughItsCatalogue()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is lorlaVia_DMKeHoach_KyHieu Then Return
+                                                       Dim g = d.Controls.OfType(Of DataGridView)().First()
+                                                       Dim t = CType(g.DataSource, DataTable)
+                                                       t.Rows.Add(DBNull.Value, "Ω", "Ký hiệu thêm thử", DBNull.Value, Color.Red.ToArgb(), Color.White.ToArgb())
+                                                       d.Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of Button)().First(Function(b) b.Text = "Lưu").PerformClick()
+                                                   End Sub)
+                frm.Show()
+                frm.btnQuanLyKyHieu.PerformClick()
+                Dim legend = CType(frm.grcKyHieu.DataSource, DataTable)
+                Assert.Contains(legend.Rows.Cast(Of DataRow)().SelectMany(Function(r) r.ItemArray), Function(v) Convert.ToString(v) = "Ký hiệu thêm thử")
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal("Ký hiệu thêm thử", Connect.ExecuteScalar("SELECT Ten_ky_hieu FROM dmKeHoachKyHieu WHERE Ky_hieu = N'Ω'"))
+        Finally
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE Ky_hieu = N'Ω'")
         End Try
     End Sub
 End Class
