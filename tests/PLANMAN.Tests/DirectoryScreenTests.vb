@@ -285,4 +285,43 @@ Public Class DirectoryScreenTests
                             "DELETE FROM STU_Lop WHERE ID_lop = " & lop & vbCrLf & "DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
         End Try
     End Sub
+    ' The invigilators planned for an exam period: each room's exam with its week, day, time, candidates and two invigilators.
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_PrintsThePlannedInvigilatorsOfThePeriodsRooms()
+        Dim khoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa coi thi')")
+        Dim bm = NewId("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'BM coi thi', " & khoa & ")")
+        Dim kh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & Year & "-" & (Year + 1) & "')")
+        Dim phong = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'IN-201')")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & Year & "-" & (Year + 1) & "', N'2', '" & Year & "-12-01', '" & Year & "-12-20')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 15, '" & Year & "-12-08', '" & Year & "-12-14')" & vbCrLf &
+                        "INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (96, N'Ca in')" & vbCrLf & "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (96, 96, N'9 giờ 30')" & vbCrLf &
+                        "INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990091, N'IN-M', N'Môn in coi thi')" & vbCrLf &
+                        "INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm) VALUES (N'IN-CB1', N'IN-CB1', N'Giám thị Một', " & bm & "), (N'IN-CB2', N'IN-CB2', N'Giám thị Hai', " & bm & ")")
+        Dim room = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, Ngay_thi, Tu_tiet, Si_so, ID_phong, ID_cb_coi_thi1, ID_cb_coi_thi2) VALUES (" & dot & ", N'990091', '" & Year & "-12-10', 96, 2, " & phong & ", N'IN-CB1', N'IN-CB2')")
+        Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv) VALUES (" & room & ", N'IN-SV1'), (" & room & ", N'IN-SV2')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = dot
+                Dim seen = Steps(Sub() frm.btnDanhSachCanBoCoiThiDuKien.PerformClick(), "", Sub(d As frmTuyChonInTCT) d.btnIn.PerformClick())
+                Assert.Empty(seen)
+            End Using
+            Dim texts = PlanTests.PreviewTexts()
+            Assert.Contains("(ĐỢT II: TỪ 01/12 ĐẾN 20/12)", texts)
+            Dim row = String.Join(" ", texts.SkipWhile(Function(t) Not t.StartsWith("Tuần 15")).Take(10))
+            Dim thu = {"Chủ nhật", "Thứ hai", "Thứ ba", "Thứ tư", "Thứ năm", "Thứ sáu", "Thứ bảy"}(New Date(Year, 12, 10).DayOfWeek)
+            Assert.Equal("Tuần 15 (8 - 14/12/" & Year & ") " & thu & " 10/12/" & Year & " 9 giờ 30 IN-201 2 Khoa coi thi Khoa coi thi Giám thị Một Giám thị Hai", row)
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_gan_cb IN (SELECT ID_gan_cb FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & room & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM PLAN_GiaoVien WHERE ID_cb LIKE N'IN-CB%'" & vbCrLf & "DELETE FROM dmMonHoc WHERE ID_mon = 990091" & vbCrLf &
+                            "DELETE FROM dmGioThi WHERE Tiet = 96" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 96" & vbCrLf & "DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & kh & vbCrLf &
+                            "DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh & vbCrLf & "DELETE FROM dmPhongHoc WHERE ID_phong = " & phong & vbCrLf &
+                            "DELETE FROM dmBoMon WHERE ID_bm = " & bm & vbCrLf & "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa)
+        End Try
+    End Sub
 End Class
