@@ -324,4 +324,37 @@ Public Class DirectoryScreenTests
                             "DELETE FROM dmBoMon WHERE ID_bm = " & bm & vbCrLf & "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa)
         End Try
     End Sub
+    <Fact>
+    Public Sub DanhMucCoSo_AddsACampus_AndEditsIt()
+        Connect.Execute("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'DC-CS1', N'Cơ sở có sẵn')")
+        Dim saved = Function() Connect.SelectTable("SELECT Ten_co_so, Dia_chi, isNgoai_tinh FROM dmCoSoDaoTao WHERE Ma_co_so = N'DC-CS2'")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucCoSo()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = RowOf(view, "Ma_co_so", "DC-CS1")
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn6), "",
+                    Sub(d As lorlaVia_DanhMucCoSo_Item)
+                        d.txtMa_co_so.Text = "DC-CS2"
+                        d.txtTen_co_so.Text = "Cơ sở mới"
+                        d.txtDia_chi.Text = "Số 1 phố Thử"
+                        d.chkIsNgoai_tinh.Checked = True
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Equal({"Cơ sở mới", "Số 1 phố Thử", "True"}, saved().Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+                view.FocusedRowHandle = RowOf(view, "Ma_co_so", "DC-CS2")
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn7), "",
+                    Sub(d As lorlaVia_DanhMucCoSo_Item)
+                        Assert.True(d.chkIsNgoai_tinh.Checked)
+                        d.txtTen_co_so.Text = "Cơ sở đổi tên"
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Equal("Cơ sở đổi tên", saved().Rows(0)("Ten_co_so"))
+                Assert.Equal("Cơ sở đổi tên", view.GetRowCellValue(RowOf(view, "Ma_co_so", "DC-CS2"), "Ten_co_so"))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE Ma_co_so LIKE N'DC-CS%'")
+        End Try
+    End Sub
 End Class
