@@ -16,10 +16,10 @@ Public Class DirectoryScreenTests
     End Function
 
     ''' <summary>Runs press; the n-th modal form of the program that opens is handed to steps(n) on a turn of the
-    ''' message loop of its own (so a step may open the next one) and closed after it; other dialogs (message
+    ''' message loop of its own (so a step may open the next one) and closed after it (a step's failure is thrown at the end); other dialogs (message
     ''' boxes) are recorded in the list returned and answered through the button named answer (or closed).</summary>
     Private Shared Function Steps(press As Action, answer As String, ParamArray handlers() As Action(Of Form)) As List(Of String)
-        Dim seen As New List(Of String), taken As New List(Of Form)
+        Dim seen As New List(Of String), taken As New List(Of Form), failure As Exception = Nothing
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick, Sub()
                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not taken.Contains(x)).ToList()
@@ -27,7 +27,11 @@ Public Class DirectoryScreenTests
                                                Dim handler = handlers(taken.Count)
                                                taken.Add(f)
                                                f.BeginInvoke(Sub()
-                                                                 handler(f)
+                                                                 Try
+                                                                     handler(f)
+                                                                 Catch ex As Exception
+                                                                     failure = If(failure, ex)
+                                                                 End Try
                                                                  If Not f.IsDisposed Then f.Close()
                                                              End Sub)
                                            Else
@@ -42,6 +46,7 @@ Public Class DirectoryScreenTests
         End Using
         ' the program leaves its closed dialogs undisposed; their message boxes would lay them out once their fonts are finalized
         taken.ForEach(Sub(f) f.Dispose())
+        If failure IsNot Nothing Then Throw failure
         Return seen
     End Function
 
@@ -355,6 +360,50 @@ Public Class DirectoryScreenTests
             End Using
         Finally
             Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE Ma_co_so LIKE N'DC-CS%'")
+        End Try
+    End Sub
+    ' A period's registrations are backed up, changed, brought back from the backup, and the backup is deleted.
+    <Fact>
+    Public Sub DanhSachDotDangKy_RestoresAPeriodsRegistrationsFromItsBackup_AndDeletesTheBackup()
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (2, N'" & Year & "-" & (Year + 1) & "', 1)")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky) VALUES (990101, " & ky & ")")
+        Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc) VALUES (" & montc & ")")
+        Dim reg = NewId("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (N'RS-SV1', " & loptc & ")")
+        Dim registered = Function() String.Join(",", Connect.SelectTable("SELECT ID, ID_sv FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+        Dim backup = Function() Connect.SelectTable("SELECT Ten_bang_backup FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhSachDotDangKy()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = Year
+                ' the list is read when the term changes
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = 0
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn18), "Yes")
+                Assert.Equal(1, backup().Rows.Count)
+                Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID = " & reg & vbCrLf & "INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (N'RS-SV2', " & loptc & ")")
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn19), "Yes",
+                    Sub(d As lorlaVia_RetoreDuLieuSinhVienDangKy)
+                        Dim press = Sub(edit As Object) CatalogueScreenTests.PressCell(d.grvDanhSach, d.grvDanhSach.Columns.First(Function(c) c.ColumnEdit Is edit))
+                        d.grvDanhSach.FocusedRowHandle = 0
+                        press(d.btnRetore)
+                        Assert.Equal(reg & ":RS-SV1", registered())
+                        press(d.btnXoa)
+                    End Sub)
+            End Using
+            Assert.Equal(0, backup().Rows.Count)
+            Assert.Empty(Connect.SelectTable("SELECT name FROM sys.tables WHERE name LIKE N'stu_danhsachloptinchi_2%'").Rows)
+        Finally
+            For Each r As DataRow In backup().Rows
+                Connect.Execute("DROP TABLE " & CStr(r(0)))
+            Next
+            Connect.Execute("DELETE FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky & vbCrLf &
+                            "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf &
+                            "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
     End Sub
 End Class
