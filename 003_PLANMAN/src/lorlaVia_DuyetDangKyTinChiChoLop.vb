@@ -61,6 +61,8 @@ Public Class lorlaVia_DuyetDangKyTinChiChoLop
         If dt Is Nothing Then Return
         Try
             grdDanhSach.EndEdit()
+            ' the grid leaves the ticked row in edit (its change only proposed) until the row is left
+            BindingContext(dt).EndCurrentEdit()
             For Each r As DataRow In dt.Rows
                 If r.RowState = DataRowState.Modified Then
                     ESSConnect.Connect.Execute("UPDATE STU_DanhSachLopTinChi SET Duyet = @Duyet WHERE ID = @ID",

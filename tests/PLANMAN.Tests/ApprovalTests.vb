@@ -125,4 +125,65 @@ Public Class ApprovalTests
             RemoveRegistration()
         End Try
     End Sub
+    <Fact>
+    Public Sub DuyetDangKyTinChi_ApprovesTheTickedRegistrationOfAClassInTheByClassDialog()
+        Try
+            Dim ids = Registration()
+            Dim lop = CInt(Connect.ExecuteScalar("SELECT ID_lop FROM STU_Lop WHERE Ten_lop = N'AP-LOP'"))
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DuyetDangKyTinChi()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.cmbNam_hoc.SelectedValue = Year
+                frm.cmbKy_dang_ky.SelectedValue = ids(0)
+                ' no fee level is set for the period: the warning is answered Yes
+                Dim seen = DirectoryScreenTests.Steps(Sub() frm.cmdDuyet_One.PerformClick(), "Yes",
+                    Sub(d As lorlaVia_DuyetDangKyTinChiChoLop)
+                        Dim all = d.Controls(1).Controls.Cast(Of Control)()
+                        all.OfType(Of ComboBox)().First().SelectedValue = ids(0)
+                        all.OfType(Of ComboBox)().Last().SelectedValue = lop
+                        Dim grid = d.Controls.OfType(Of DataGridView)().Single()
+                        Assert.Equal("AP-LHP", grid.Rows.Cast(Of DataGridViewRow)().Single().Cells("Ten_lop_hp").Value)
+                        grid.Rows(0).Cells("Duyet").Value = True
+                        all.OfType(Of Button)().Single().PerformClick()
+                    End Sub)
+                Assert.Contains(seen, Function(s) s.Contains("Đã duyệt thành công"))
+            End Using
+            Assert.True(Duyet(ids(3)))
+        Finally
+            RemoveRegistration()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DangKyMoKhoaTKB_ShowsAnApprovedRequestsRecord_AndWithdrawsTheApproval()
+        Dim kh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & Year & "-" & (Year + 1) & "')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & Year & "-" & (Year + 1) & "', 1)")
+        Assert.True(Program.SignIn("admin"))
+        Dim req = NewId("INSERT INTO Plan_DangKyMoKhoaTKB (Ky_dang_ky, ID_cb_yeu_cau, Noi_dung, Duyet, ID_cb_xu_ly, Thoi_gian_duyet) VALUES (" & ky & ", N'" & CStr(mdlCommon.gobjUser.UserID) & "', N'Mở lịch thử', 1, N'" & CStr(mdlCommon.gobjUser.UserID) & "', GETDATE())")
+        Try
+            Using frm As New lorlaVia_DangKyMoKhoaTKB()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = ky
+                Dim v = frm.grvDanhSach
+                v.FocusedRowHandle = 0
+                Dim record As String() = Nothing
+                DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(v, v.Columns.First(Function(c) c.ColumnEdit Is frm.btnTheoDoi)), "",
+                    Sub(d As lorlaVia_DangKyMoKhoaTKB_Log) record = CType(d.Controls.OfType(Of DataGridView)().Single().DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)) & ": " & CStr(r(1))).ToArray())
+                Assert.Contains("Nội dung: Mở lịch thử", record)
+                Assert.Contains("Người xử lý: Quản trị hệ thống", record)
+                v.SetRowCellValue(0, "Chon", True)
+                DirectoryScreenTests.Steps(Sub() frm.btnHuyDuyet.PerformClick(), "OK")
+                Assert.Equal("Tổng có 1 yêu cầu, 1 yêu cầu chưa duyệt", v.ViewCaption)
+            End Using
+            Dim row = Connect.SelectTable("SELECT Duyet, Thoi_gian_duyet FROM Plan_DangKyMoKhoaTKB WHERE ID = " & req).Rows(0)
+            Assert.False(CBool(row("Duyet")))
+            Assert.IsType(Of DBNull)(row("Thoi_gian_duyet"))
+        Finally
+            Connect.Execute("DELETE FROM Plan_DangKyMoKhoaTKB WHERE ID = " & req & vbCrLf & "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky & vbCrLf &
+                            "DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
+        End Try
+    End Sub
 End Class

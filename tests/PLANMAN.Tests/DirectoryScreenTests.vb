@@ -18,7 +18,7 @@ Public Class DirectoryScreenTests
     ''' <summary>Runs press; the n-th modal form of the program that opens is handed to steps(n) on a turn of the
     ''' message loop of its own (so a step may open the next one) and closed after it (a step's failure is thrown at the end); other dialogs (message
     ''' boxes) are recorded in the list returned and answered through the button named answer (or closed).</summary>
-    Private Shared Function Steps(press As Action, answer As String, ParamArray handlers() As Action(Of Form)) As List(Of String)
+    Friend Shared Function Steps(press As Action, answer As String, ParamArray handlers() As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String), taken As New List(Of Form), failure As Exception = Nothing
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick, Sub()
@@ -46,7 +46,7 @@ Public Class DirectoryScreenTests
         End Using
         ' the program leaves its closed dialogs undisposed; their message boxes would lay them out once their fonts are finalized
         taken.ForEach(Sub(f) f.Dispose())
-        If failure IsNot Nothing Then Throw failure
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Return seen
     End Function
 
