@@ -2308,7 +2308,7 @@ CREATE TABLE dbo.[TCT_DotThi] (
     [ID_dot_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Den_ngay] DATETIME,
     [Hoc_ky] INT,
-    [ID_cb_pham_vi] NVARCHAR(50),
+    [ID_cb_pham_vi] NVARCHAR(MAX),
     [ID_cb_tao] NVARCHAR(50),
     [Lan_thi] INT,
     [Mo_ta] NVARCHAR(MAX),

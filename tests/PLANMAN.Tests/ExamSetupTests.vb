@@ -270,4 +270,34 @@ Public Class ExamSetupTests
                             "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
     End Sub
+    <Fact>
+    Public Sub DotThiTheoKy_GivesTheTickedLecturersAccessToAnExamPeriod()
+        Dim year As Integer = Date.Today.Year + 4
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'00000000-0000-0000-0000-0000000000d1', N'PQ-1', N'Phân quyền 1'), (N'00000000-0000-0000-0000-0000000000d2', N'PQ-2', N'Phân quyền 2')")
+        Assert.True(Program.SignIn("admin"))
+        Dim admin = CStr(mdlCommon.gobjUser.UserID)
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi, ID_cb_tao, ID_cb_pham_vi) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', 1, N'" & admin & "', N'" & admin & "')")
+        Dim tick = Sub(view As DevExpress.XtraGrid.Views.Grid.GridView, ma As String) view.SetRowCellValue(Enumerable.Range(0, view.RowCount).First(Function(h) Equals(view.GetRowCellValue(h, "Ma_cb"), ma)), "Chon", True)
+        Try
+            Using frm As New lorlaVia_DotThiTheoKy()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                frm.grvDanhSach.FocusedRowHandle = 0
+                DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSach, frm.GridColumn10), "",
+                    Sub(d As lorlaVia_PhanQuyen)
+                        tick(d.grvDanhMuc, "PQ-1")
+                        tick(d.grvDanhMuc, "PQ-2")
+                        d.btnThem.PerformClick()
+                        tick(d.grvDanhSach, "admin")
+                        d.btnXoa.PerformClick()
+                        d.btnCapNhat.PerformClick()
+                    End Sub)
+            End Using
+            Dim scope = CStr(Connect.ExecuteScalar("SELECT ID_cb_pham_vi FROM TCT_DotThi WHERE ID_dot_thi = " & dot)).Split(","c)
+            Assert.Equal({"00000000-0000-0000-0000-0000000000d1", "00000000-0000-0000-0000-0000000000d2"}, scope.OrderBy(Function(x) x).ToArray())
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM PLAN_GiaoVien WHERE Ma_cb LIKE N'PQ-%'")
+        End Try
+    End Sub
 End Class
