@@ -300,4 +300,47 @@ Public Class ExamSetupTests
             Connect.Execute("DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM PLAN_GiaoVien WHERE Ma_cb LIKE N'PQ-%'")
         End Try
     End Sub
+    <Fact>
+    Public Sub DotThiTheoKy_AssignsExamComponentsToACreditClass_AndRemovesOne()
+        Dim year As Integer = Date.Today.Year + 4
+        Assert.True(Program.SignIn("admin"))
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi, ID_cb_tao) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', 1, N'" & CStr(mdlCommon.gobjUser.UserID) & "')")
+        Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (Ten_lop_hp) VALUES (N'TP-LHP')")
+        Dim tp = {NewId("INSERT INTO dmThanhPhanThi (Ten_thanh_phan) VALUES (N'TP Lý thuyết')"), NewId("INSERT INTO dmThanhPhanThi (Ten_thanh_phan) VALUES (N'TP Thực hành')")}
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990111, N'TP-M', N'Môn thành phần')" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, ID_lop_tc, [Group], ID_thanh_phan_thi, ID_hinh_thuc, So_tin_chi) VALUES (" & dot & ", 990111, " & loptc & ", 0, 0, 0, 3)")
+        Dim parts = Function() Connect.SelectTable("SELECT ID_thanh_phan_thi FROM TCT_DotThi_Mon WHERE ID_lop_tc = " & loptc & " ORDER BY ID_thanh_phan_thi").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray()
+        Try
+            Using frm As New lorlaVia_DotThiTheoKy()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                frm.grvDanhSach.FocusedRowHandle = 0
+                DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSach, frm.GridColumn12), "Yes",
+                    Sub(d As lorlaVia_GanThanhPhanThi)
+                        ' the subject is focused: its credit classes are listed
+                        d.grvDanhSachMon.FocusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle
+                        d.grvDanhSachMon.FocusedRowHandle = 0
+                        Assert.Equal("TP-LHP", d.grvDanhSach.GetRowCellValue(0, "Ten_lop_hp"))
+                        d.grvDanhSach.FocusedRowHandle = 0
+                        CatalogueScreenTests.PressCell(d.grvDanhSach, d.GridColumn9)
+                        Assert.Equal(tp, parts())
+                        Dim shown = d.grvDanhSachThanhPhanThi
+                        shown.FocusedRowHandle = Enumerable.Range(0, shown.RowCount).First(Function(h) Equals(shown.GetRowCellValue(h, "ID_thanh_phan_thi"), tp(1)))
+                        CatalogueScreenTests.PressCell(shown, d.GridColumn12)
+                    End Sub,
+                    Sub(c As lorlaVia_TCT_ChonThanhPhanThi)
+                        For h As Integer = 0 To c.grvDanhSachThanhPhanThi.RowCount - 1
+                            If tp.Contains(CInt(c.grvDanhSachThanhPhanThi.GetRowCellValue(h, "ID_thanh_phan_thi"))) Then c.grvDanhSachThanhPhanThi.SetRowCellValue(h, "Chon", True)
+                        Next
+                        c.btnLuu.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal({tp(0)}, parts())
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon = 990111" & vbCrLf & "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM dmThanhPhanThi WHERE ID_thanh_phan_thi IN (" & tp(0) & ", " & tp(1) & ")")
+        End Try
+    End Sub
 End Class
