@@ -17,7 +17,8 @@ Public Class DirectoryScreenTests
 
     ''' <summary>Runs press; the n-th modal form of the program that opens is handed to steps(n) on a turn of the
     ''' message loop of its own (so a step may open the next one) and closed after it (a step's failure is thrown at the end); other dialogs (message
-    ''' boxes) are recorded in the list returned and answered through the button named answer (or closed).</summary>
+    ''' boxes) are recorded in the list returned and answered through the first button that answer names
+    ''' ("Yes,OK=5": Yes, or OK after typing 5 in the text box), or closed.</summary>
     Friend Shared Function Steps(press As Action, answer As String, ParamArray handlers() As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String), taken As New List(Of Form), failure As Exception = Nothing
         Using timer As New Timer With {.Interval = 50}
@@ -36,8 +37,10 @@ Public Class DirectoryScreenTests
                                                              End Sub)
                                            Else
                                                seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                                               Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
-                                               If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                               Dim a = answer.Split(","c).Select(Function(x) x.Split("="c)).FirstOrDefault(Function(x) f.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = x(0)))
+                                               If a Is Nothing Then f.Close() : Continue For
+                                               If a.Length > 1 Then f.Controls.OfType(Of TextBox)().First().Text = a(1)
+                                               f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = a(0)).PerformClick()
                                            End If
                                        Next
                                    End Sub

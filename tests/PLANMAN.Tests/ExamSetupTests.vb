@@ -343,4 +343,46 @@ Public Class ExamSetupTests
                             "DELETE FROM dmThanhPhanThi WHERE ID_thanh_phan_thi IN (" & tp(0) & ", " & tp(1) & ")")
         End Try
     End Sub
+    <Fact>
+    Public Sub DotThiTheoKy_AddsAnExamVersion_NumbersTheTickedOne_AndDeletesIt()
+        Dim year As Integer = Date.Today.Year + 4
+        Assert.True(Program.SignIn("admin"))
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi, ID_cb_tao) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', 1, N'" & CStr(mdlCommon.gobjUser.UserID) & "')")
+        Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (Ten_lop_hp) VALUES (N'TD-LHP')")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990121, N'TD-M', N'Môn tách đề')" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, ID_lop_tc, [Group], ID_thanh_phan_thi, ID_hinh_thuc, So_tin_chi, So_phut_thi, ID_nguon_du_lieu) VALUES (" & dot & ", 990121, " & loptc & ", 1, 0, 0, 3, 90, 0)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", N'990121', 5, 0)")
+        Dim groups = Function() Connect.SelectTable("SELECT [Group] FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & " ORDER BY [Group]").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray()
+        Try
+            Using frm As New lorlaVia_DotThiTheoKy()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                frm.grvDanhSach.FocusedRowHandle = 0
+                DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSach, frm.GridColumn8), "Yes,OK=5",
+                    Sub(d As lorlaVia_TachDe)
+                        ' the subject is focused: its versions are listed
+                        d.grvDanhSachMon.FocusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle
+                        d.grvDanhSachMon.FocusedRowHandle = 0
+                        Dim v = d.grvDanhSach
+                        v.FocusedRowHandle = 0
+                        CatalogueScreenTests.PressCell(v, d.GridColumn8)
+                        Assert.Equal({1, 2}, groups())
+                        Dim added = Enumerable.Range(0, v.RowCount).First(Function(h) CInt(v.GetRowCellValue(h, "Group")) = 2)
+                        v.SetRowCellValue(added, "Chon", True)
+                        d.btnNhapMaDe.PerformClick()
+                        d.btnCapNhat.PerformClick()
+                        Assert.Equal({1, 5}, groups())
+                        v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(h) CInt(v.GetRowCellValue(h, "Group")) = 5)
+                        CatalogueScreenTests.PressCell(v, d.GridColumn9)
+                    End Sub)
+            End Using
+            Assert.Equal({1}, groups())
+            Assert.Empty(Connect.SelectTable("SELECT * FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot).Rows)
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM dmMonHoc WHERE ID_mon = 990121" & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc)
+        End Try
+    End Sub
 End Class
