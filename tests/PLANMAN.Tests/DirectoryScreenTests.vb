@@ -39,7 +39,7 @@ Public Class DirectoryScreenTests
                                                seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
                                                Dim a = answer.Split(","c).Select(Function(x) x.Split("="c)).FirstOrDefault(Function(x) f.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = x(0)))
                                                If a Is Nothing Then f.Close() : Continue For
-                                               If a.Length > 1 Then f.Controls.OfType(Of TextBox)().First().Text = a(1)
+                                               If a.Length > 1 AndAlso f.Controls.OfType(Of TextBox)().Any() Then f.Controls.OfType(Of TextBox)().First().Text = a(1)
                                                f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = a(0)).PerformClick()
                                            End If
                                        Next

@@ -162,9 +162,8 @@ Public Class ExamSetupTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub ChiaSoLuongPhong_DividesASubjectsCandidatesIntoRoomsOfTheTypedCapacity_PlacesThem_AndGeneratesTheExam()
-        Dim year As Integer = Date.Today.Year + 4
+    ' A period's subject taken by three students of a credit class; returns the period, the class and the credit class.
+    Private Shared Function ChiaData(year As Integer) As Integer()
         Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
         Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop) VALUES (N'CP-LOP')")
         Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (Ten_lop_hp) VALUES (N'CP-LHP')")
@@ -176,10 +175,48 @@ Public Class ExamSetupTests
                             "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & lop & ", 0)" & vbCrLf &
                             "INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky) VALUES (N'" & sv & "', " & loptc & ", 1, 0)")
         Next
+        Return {dot, lop, loptc}
+    End Function
+
+    Private Shared Sub RemoveChia(k As Integer())
+        Dim dot = k(0)
+        Connect.Execute("DELETE FROM MARK_TochucThiChiTiet_TC WHERE ID_thi IN (SELECT ID_thi FROM MARK_TochucThi_TC WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
+                        "DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main IN (SELECT ID_thi FROM MARK_TochucThi_TC WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
+                        "DELETE FROM MARK_TochucThi_TC WHERE ID_dot_thi = " & dot & vbCrLf &
+                        "DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (SELECT ID_dot_thi_phong FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
+                        "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & k(2) & vbCrLf &
+                        "DELETE FROM STU_DanhSach WHERE ID_lop = " & k(1) & vbCrLf &
+                        "DELETE FROM STU_HoSoSinhVien WHERE Ma_sv LIKE N'CP-SV%'" & vbCrLf &
+                        "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf &
+                        "DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf &
+                        "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
+                        "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                        "DELETE FROM dmMonHoc WHERE ID_mon = 990041" & vbCrLf &
+                        "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k(2) & vbCrLf &
+                        "DELETE FROM STU_Lop WHERE ID_lop = " & k(1))
+    End Sub
+
+    ' The room-division screen opened on the period's only subject.
+    Private Shared Function OpenChia(year As Integer, dot As Integer) As lorlaVia_ChiaSoLuongPhong
+        Dim frm As New lorlaVia_ChiaSoLuongPhong()
+        frm.Show()
+        frm.cmbNam_hoc.SelectedValue = year
+        ' the period list is filled when the term changes
+        frm.cmbHoc_ky.SelectedValue = 1
+        frm.cmbHoc_ky.SelectedValue = 2
+        frm.luDot.EditValue = dot
+        frm.grvDanhSach.FocusedRowHandle = 0
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub ChiaSoLuongPhong_DividesASubjectsCandidatesIntoRoomsOfTheTypedCapacity_PlacesThem_GeneratesTheExam_AndWithdrawsIt()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year), dot = k(0)
         Try
             Assert.True(Program.SignIn("admin"))
             Dim notices As Integer
-            Using frm As New lorlaVia_ChiaSoLuongPhong(), answers As New Timer With {.Interval = 50}
+            Using answers As New Timer With {.Interval = 50}
                 ' the confirmation is answered Yes, the capacity asked for is typed as 2
                 AddHandler answers.Tick, Sub()
                                              For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
@@ -191,49 +228,60 @@ Public Class ExamSetupTests
                                              Next
                                          End Sub
                 answers.Start()
-                frm.Show()
-                frm.cmbNam_hoc.SelectedValue = year
-                ' the period list is filled when the term changes
-                frm.cmbHoc_ky.SelectedValue = 1
-                frm.cmbHoc_ky.SelectedValue = 2
-                frm.luDot.EditValue = dot
-                Dim view = frm.grvDanhSach
-                Assert.Equal(1, view.RowCount)
-                Assert.Equal(3, CInt(view.GetRowCellValue(0, "Tong_so")))
-                view.FocusedRowHandle = 0
-                frm.mneChiaPhongTheoSoLuong.PerformClick()
-                Dim rooms = Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & " ORDER BY Ten_phong")
-                Assert.Equal({"P 1:2", "P 2:1"}, rooms.Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("Si_so")).ToArray())
-                Assert.Equal(2, frm.grvDanhSachPhong.RowCount)
-                ' the automatic division (by name, numbers two digits long) fills the rooms in turn; it ends with its third notice
-                frm.btnChiaTuDong.PerformClick()
-                Dim placed = Function() Connect.SelectTable("SELECT p.Ten_phong, t.SBD FROM TCT_DotThi_ThiSinh t JOIN TCT_DotThi_Phong p ON p.ID_dot_thi_phong = t.ID_dot_thi_phong WHERE p.ID_dot_thi = " & dot & " ORDER BY t.SBD")
-                Dim until = Date.Now.AddSeconds(20)
-                While notices < 3 AndAlso Date.Now < until
-                    Application.DoEvents()
-                End While
-                Assert.Equal({"P 1:01", "P 1:02", "P 2:03"}, placed().Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("SBD")).ToArray())
-                ' locked, then generated into the exam organisation: each room with its candidates and their numbers
-                frm.btnKhoa.PerformClick()
-                frm.btnGenToChuThi.PerformClick()
-                Dim made = Connect.SelectTable("SELECT p.Ten_phong, c.So_bao_danh FROM MARK_TochucThiChiTiet_TC c JOIN MARK_ToChucThiPhong_TC p ON p.ID_phong_thi = c.ID_phong_thi JOIN MARK_TochucThi_TC t ON t.ID_thi = p.ID_thi_main WHERE t.ID_dot_thi = " & dot & " ORDER BY c.So_bao_danh")
-                Assert.Equal({"P 1:01", "P 1:02", "P 2:03"}, made.Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("So_bao_danh")).ToArray())
+                Using frm = OpenChia(year, dot)
+                    Dim view = frm.grvDanhSach
+                    Assert.Equal(1, view.RowCount)
+                    Assert.Equal(3, CInt(view.GetRowCellValue(0, "Tong_so")))
+                    frm.mneChiaPhongTheoSoLuong.PerformClick()
+                    Dim rooms = Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & " ORDER BY Ten_phong")
+                    Assert.Equal({"P 1:2", "P 2:1"}, rooms.Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("Si_so")).ToArray())
+                    Assert.Equal(2, frm.grvDanhSachPhong.RowCount)
+                    ' the automatic division (by name, numbers two digits long) fills the rooms in turn; it ends with its third notice
+                    frm.btnChiaTuDong.PerformClick()
+                    Dim placed = Function() Connect.SelectTable("SELECT p.Ten_phong, t.SBD FROM TCT_DotThi_ThiSinh t JOIN TCT_DotThi_Phong p ON p.ID_dot_thi_phong = t.ID_dot_thi_phong WHERE p.ID_dot_thi = " & dot & " ORDER BY t.SBD")
+                    Dim until = Date.Now.AddSeconds(20)
+                    While notices < 3 AndAlso Date.Now < until
+                        Application.DoEvents()
+                    End While
+                    Assert.Equal({"P 1:01", "P 1:02", "P 2:03"}, placed().Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("SBD")).ToArray())
+                    ' locked, then generated into the exam organisation: each room with its candidates and their numbers
+                    frm.btnKhoa.PerformClick()
+                    frm.btnGenToChuThi.PerformClick()
+                    Dim made = Function() Connect.SelectTable("SELECT p.Ten_phong, c.So_bao_danh FROM MARK_TochucThiChiTiet_TC c JOIN MARK_ToChucThiPhong_TC p ON p.ID_phong_thi = c.ID_phong_thi JOIN MARK_TochucThi_TC t ON t.ID_thi = p.ID_thi_main WHERE t.ID_dot_thi = " & dot & " ORDER BY c.So_bao_danh")
+                    Assert.Equal({"P 1:01", "P 1:02", "P 2:03"}, made().Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("So_bao_danh")).ToArray())
+                    ' the generated exam is withdrawn, then the subject is unlocked
+                    frm.btnThuHoiLaiToChucThi.PerformClick()
+                    Assert.Empty(made().Rows)
+                    frm.btnMoKhoa.PerformClick()
+                    Assert.False(CBool(Connect.ExecuteScalar("SELECT isLock FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot)))
+                End Using
             End Using
         Finally
-            Connect.Execute("DELETE FROM MARK_TochucThiChiTiet_TC WHERE ID_thi IN (SELECT ID_thi FROM MARK_TochucThi_TC WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
-                            "DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main IN (SELECT ID_thi FROM MARK_TochucThi_TC WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
-                            "DELETE FROM MARK_TochucThi_TC WHERE ID_dot_thi = " & dot & vbCrLf &
-                            "DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (SELECT ID_dot_thi_phong FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
-                            "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
-                            "DELETE FROM STU_DanhSach WHERE ID_lop = " & lop & vbCrLf &
-                            "DELETE FROM STU_HoSoSinhVien WHERE Ma_sv LIKE N'CP-SV%'" & vbCrLf &
-                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf &
-                            "DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf &
-                            "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
-                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
-                            "DELETE FROM dmMonHoc WHERE ID_mon = 990041" & vbCrLf &
-                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
-                            "DELETE FROM STU_Lop WHERE ID_lop = " & lop)
+            RemoveChia(k)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChiaSoLuongPhong_DividesASubjectIntoTheTypedNumberOfRooms_ResizesOne_AndDeletesOne()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Dim rooms = Function() String.Join(",", Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & k(0) & " ORDER BY Ten_phong").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenChia(year, k(0))
+                DirectoryScreenTests.Steps(Sub() frm.mneChiaPhongTheoSoPhong.PerformClick(), "Yes,OK=2")
+                Assert.Equal("P 1:2,P 2:1", rooms())
+                Dim room = Function(name As String) Enumerable.Range(0, frm.grvDanhSachPhong.RowCount).First(Function(h) Equals(frm.grvDanhSachPhong.GetRowCellValue(h, "Ten_phong"), name))
+                frm.grvDanhSachPhong.FocusedRowHandle = room("P 2")
+                DirectoryScreenTests.Steps(Sub() frm.btnThayDoiSiSoDuKien.PerformClick(), "OK=3")
+                Assert.Equal("P 1:2,P 2:3", rooms())
+                frm.grvDanhSachPhong.FocusedRowHandle = room("P 1")
+                DirectoryScreenTests.Steps(Sub() frm.btnXoaPhongThi.PerformClick(), "Yes,OK")
+                Assert.Equal("P 1:3", rooms())
+                Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT So_luong_phong FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & k(0))))
+            End Using
+        Finally
+            RemoveChia(k)
         End Try
     End Sub
 
