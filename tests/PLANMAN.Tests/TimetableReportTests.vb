@@ -1,0 +1,149 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The timetable screens' print buttons (issue 22): each shows its report in the preview with the rows the test made.
+<Collection("Program")>
+Public Class TimetableReportTests
+    Private Shared Function Ins(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' Raises a control's Click, as a click on a tab header does.
+    Private Shared Sub ClickOn(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_PrintsTheWeekInTheTwoSessionLayout_ByClassLecturerAndRoom()
+        Dim ids = TimetableGridTests.MakePlan()
+        Const gv As String = "00000000-0000-0000-0000-00000000c201"
+        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-R1', N'Môn in TKB')")
+        Dim km = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
+        Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-IN1')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'GV-IN', N'Giảng viên in', 1)")
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, ID_phong, Top_thu, Da_xep_lich) VALUES (" & km & ", " & ids(2) & ", 1, 0, 2, N'" & gv & "', " & ph & ", 1, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim o = TryCast(f, frmTKB_open)
+                                                                  If o Is Nothing Then Return False
+                                                                  o.lstNamhoc.SelectedValue = "2091-2092" : o.radKy1.Checked = True : o.cmdOpen.PerformClick()
+                                                                  Return True
+                                                              End Function)
+                    frm.cmdOpen.PerformClick()
+                    frm.cmbTuan.SelectedValue = ids(2)
+                End Using
+                ' the class tab is shown first, then the lecturer and room tabs; each is printed (Tuesday's first period is N5 / N11)
+                For Each pr In {Tuple.Create(0, "TKB-L1", "THỜI KHÓA BIỂU TUẦN THỨ 2"), Tuple.Create(1, "Giảng viên in", "THỜI KHÓA BIỂU THEO GIÁO VIÊN TUẦN THỨ 2"),
+                                 Tuple.Create(2, "P-IN1", "THỜI KHÓA BIỂU THEO PHÒNG TUẦN THỨ 2")}
+                    frm.TabControl1.SelectedIndex = pr.Item1
+                    ClickOn(frm.TabControl1)
+                    Using shown As New TimetableGridTests.Modals()
+                        frm.InTheoMẫuTKBMớiToolStripMenuItem.PerformClick()
+                        Assert.Empty(shown.Seen)
+                    End Using
+                    Dim texts = TimetableGridTests.ReportTexts()
+                    Assert.Contains(pr.Item3, texts)
+                    Dim row = texts.SkipWhile(Function(t) t <> pr.Item2).ToList()
+                    Assert.Equal({"TKB-R1 P-IN1", "TKB-L1 TKB-R1 P-IN1", "TKB-L1 TKB-R1"}(pr.Item1), row(5))
+                Next
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2))
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & km)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ph)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub ThoiKhoaBieuTheoDot_PrintsTheFacultysOrTheSchoolsClassesWithoutTheirKeyColumns()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim khoa = Ins("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa In')")
+        Dim bm = Ins("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn In', " & khoa & ")")
+        Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE ID_mon = " & tc(1))
+        Dim tieuDe = Ins("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_Ten_truong) VALUES (N'TRƯỜNG IN')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
+                                                                  If o Is Nothing Then Return False
+                                                                  o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030
+                                                                  o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
+                                                                  Return True
+                                                              End Function)
+                    frm.cmdMo.PerformClick()
+                End Using
+                ' the faculty's timetable, then the whole school's (no faculty chosen), which adds the managing faculty
+                For Each k In {khoa, -1}
+                    If k > 0 Then frm.cmbID_Khoa_quan_ly.SelectedValue = k Else frm.cmbID_Khoa_quan_ly.SelectedIndex = -1
+                    frm.cmdIn.PerformClick()
+                    Dim texts = TimetableGridTests.ReportTexts()
+                    Assert.Contains(texts, Function(t) t.Contains(If(k > 0, "ĐƠN VỊ: KHOA IN", "ĐƠN VỊ: PHÒNG ĐÀO TẠO")))
+                    Dim head = {"STT", "Mã học phần", "Tên học phần", "Số tín chỉ", "Tên lớp tín chỉ", "Giáo viên", "Phòng học", "Thời gian", "Lớp sinh hoạt"}
+                    Dim row = {"1", "TKB-TC", "Môn tín chỉ TKB", "", "TKB-TC.1", "", "P-TKB", "Thứ 3(T1-3)", "TKB-L1"}
+                    If k < 0 Then head = head.Concat({"Khoa quản lý"}).ToArray() : row = row.Concat({"Khoa In"}).ToArray()
+                    Assert.Equal(head.Concat(row), texts.SkipWhile(Function(t) t <> "STT").Take(head.Length * 2))
+                Next
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & tieuDe)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & bm)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & khoa)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub XepLichTheoPhong_PrintsTheFreeRoomsOfEachFloorInTheDatesAndPeriodsTyped()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim nha = Ins("INSERT INTO dmToaNha (Ten_nha) VALUES (N'Nhà IN')")
+        Dim tang = Ins("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng IN')")
+        Dim free = Ins("INSERT INTO dmPhongHoc (So_phong, ID_nha, ID_tang) VALUES (N'P-IN2', " & nha & ", " & tang & ")")
+        Connect.Execute("UPDATE dmPhongHoc SET ID_nha = " & nha & ", ID_tang = " & tang & " WHERE ID_phong = " & tc(4))
+        Dim texts As List(Of String) = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXepThoiKhoaBieuTinChiVALLALIN(), answer As New TimetableGridTests.Modals(
+                Function(f)
+                    Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                    If box IsNot Nothing Then ' the two input boxes: the dates, then the periods
+                        box.Text = If(f.Controls.OfType(Of Label)().Any(Function(l) l.Text.Contains("ngày")), "2030/09/03-2030/09/16", "1-8")
+                        f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                        Return True
+                    End If
+                    Dim x = TryCast(f, lorlaVia_XemVaXepThoiKhoaBieuTheoPhong)
+                    If x Is Nothing Then Return False
+                    x.luTu_tuan.EditValue = 1 : x.luDen_tuan.EditValue = 2
+                    x.btnInDanhSachPhongTrong.PerformClick()
+                    texts = TimetableGridTests.ReportTexts()
+                    x.Close()
+                    Return True
+                End Function)
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = 2030
+                frm.cmbHocKy.SelectedValue = 1
+                frm.luDot.EditValue = tc(0)
+                frm.cmbTuanThu.SelectedValue = ids(1)
+                frm.btnReload.PerformClick()
+                frm.btnXepLichTheoPhong.PerformClick()
+            End Using
+            Assert.Contains(texts, Function(t) t.Contains("TÍNH TỪ NGÀY 2030/09/03 ĐẾN NGÀY 2030/09/16"))
+            Assert.Equal({"Nhà IN", "Tầng IN", "1"}, texts.SkipWhile(Function(t) t <> "Nhà IN").Take(3))
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & free)
+            Connect.Execute("DELETE FROM dmTang WHERE ID_tang = " & tang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & nha)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+End Class
