@@ -3,6 +3,6 @@ Public Class rptBRARATOR_LichThiKetThucHocPhan
     Inherits rptDanhSachBang
 
     Public Sub New(dt As DataTable)
-        ShowTable(dt, TitleOf(dt))
+        ShowCandidates(dt, "Ngay_thi|Ngày thi|1", "Ca_thi|Ca|0.5", "So_phong|Phòng|0.8")
     End Sub
 End Class

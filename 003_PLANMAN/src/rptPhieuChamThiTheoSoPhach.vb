@@ -3,6 +3,6 @@ Public Class rptPhieuChamThiTheoSoPhach
     Inherits rptDanhSachBang
 
     Public Sub New(dt As DataTable)
-        ShowTable(dt, FirstValue(dt, "Tieu_de1"))
+        ShowTable(dt, TitleOf(dt), "#", "So_phach|Số phách|1.5", "Tui_so|Túi số|1", "So_phong|Phòng|1.5")
     End Sub
 End Class

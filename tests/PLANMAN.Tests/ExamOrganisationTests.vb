@@ -15,7 +15,7 @@ Public Class ExamOrganisationTests
     End Function
 
     ''' <summary>Runs the action on each modal form that opens (once), records its labels, then closes it.</summary>
-    Private Class Modal
+    Friend Class Modal
         Implements IDisposable
         Public ReadOnly Seen As New List(Of String)
         Private ReadOnly mTimer As New Timer With {.Interval = 50}
@@ -38,7 +38,7 @@ Public Class ExamOrganisationTests
     End Class
 
     ''' <summary>The texts on the pages of the report preview the last print button showed (then closed).</summary>
-    Private Shared Function PreviewTexts() As List(Of String)
+    Friend Shared Function PreviewTexts() As List(Of String)
         Dim f = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last()
         Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
         f.Close()
@@ -46,10 +46,11 @@ Public Class ExamOrganisationTests
     End Function
 
     ''' <summary>An exam of a new subject in term 1 of the test year, with one room and three students of one class in it.</summary>
-    Private Shared Function NewExam() As Integer()
+    Friend Shared Function NewExam() As Integer()
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT02', N'Môn thi có phòng')")
         Dim idThi = NewId("INSERT INTO MARK_TochucThi_TC (Hoc_ky, Nam_hoc, ID_mon, Lan_thi, Dot_thi, Ngay_thi, ID_dot_thi, Khoa_hoc) VALUES (1, N'" & NamHoc & "', " & idMon & ", 1, 1, '" & Year & "-12-20', 0, 45)")
-        Dim idPhong = NewId("INSERT INTO MARK_ToChucThiPhong_TC (ID_thi_main, ID_phong, Ten_phong, Dot_thi, Ngay_thi, Tu_tiet, ID_dot_thi_phong) VALUES (" & idThi & ", 0, N'P 1', 1, '" & Year & "-12-20', 0, 0)")
+        Dim idPhongHoc = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TCT-P1', 40)")
+        Dim idPhong = NewId("INSERT INTO MARK_ToChucThiPhong_TC (ID_thi_main, ID_phong, Ten_phong, Dot_thi, Ngay_thi, Tu_tiet, ID_dot_thi_phong) VALUES (" & idThi & ", " & idPhongHoc & ", N'P 1', 1, '" & Year & "-12-20', 0, 0)")
         Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa có thi')")
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ có thi')")
         Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành có thi', 0)")
@@ -60,10 +61,10 @@ Public Class ExamOrganisationTests
             Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (N'TCT" & p(0) & "', " & idLop & ")")
             Connect.Execute("INSERT INTO MARK_TochucThiChiTiet_TC (ID_thi, ID_sv, ID_phong_thi) VALUES (" & idThi & ", N'TCT" & p(0) & "', " & idPhong & ")")
         Next
-        Return {idMon, idThi, idPhong, idLop, idKhoa, idHe, idCn}
+        Return {idMon, idThi, idPhong, idLop, idKhoa, idHe, idCn, idPhongHoc}
     End Function
 
-    Private Shared Sub DeleteExam(ids As Integer())
+    Friend Shared Sub DeleteExam(ids As Integer())
         Connect.Execute("DELETE FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1))
         Connect.Execute("DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main = " & ids(1))
         Connect.Execute("DELETE FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1))
@@ -74,6 +75,7 @@ Public Class ExamOrganisationTests
         Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & ids(4))
         Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & ids(5))
         Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & ids(6))
+        Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ids(7))
     End Sub
 
     <Fact>
@@ -207,6 +209,15 @@ Public Class ExamOrganisationTests
                 CType(frm.grcPhong_thi.DataSource, DataView).Cast(Of DataRowView)().First(Function(r) CInt(r("ID_phong")) = idPhong)("Chon") = True
                 frm.btnSave.PerformClick()
                 Assert.Contains(answer.Seen, Function(s) s.Contains("tổ chức thi thành công"))
+                ' the exam timetable of the term's class exams between the two dates
+                frm.dtpTu_ngay.Value = New Date(Year, 6, 1)
+                frm.dtpDen_ngay.Value = New Date(Year, 6, 30)
+                frm.dtpTu_ngay.Checked = True
+                frm.dtpDen_ngay.Checked = True
+                frm.btnIn_bao_cao.PerformClick()
+                Dim texts = PreviewTexts()
+                Assert.Contains("TCT-NC", texts)
+                Assert.Contains(texts, Function(t) t.Contains("TCT-201"))
             End Using
             Dim exam = Connect.SelectTable("SELECT t.ID_mon, t.Dot_thi, t.Cap_tiet, c.ID_phong FROM MARK_ToChucThi_NienChe t JOIN Mark_ToChucThiChiTiet_NienChe c ON c.ID_thi = t.ID_thi WHERE t.ID_lop = " & idLop)
             Assert.Equal({idMon, 2, 3, idPhong}, exam.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CInt(v)))

@@ -274,7 +274,7 @@ Namespace DevExpress.XtraReports.UI
                     o.Bricks.Add(New Brick With {.Kind = BrickKind.Picture, .Rect = New RectangleF(x, y, c.WidthF, c.HeightF), .Image = img,
                                  .Borders = c.Borders, .BorderColor = c.BorderColor, .BorderWidth = c.BorderWidth, .Source = c})
                 ElseIf TypeOf c Is XRLabel Then
-                    Dim b = TextBrick(c, New RectangleF(x, y, c.WidthF, c.HeightF))
+                    Dim b = TextBrick(c, New RectangleF(x, y, c.WidthF, c.HeightF), run)
                     h = Math.Max(h, If(c.CanGrow, NeededHeight(c, b), 0))
                     b.Rect.Height = h
                     o.Bricks.Add(b)
@@ -294,10 +294,10 @@ Namespace DevExpress.XtraReports.UI
             End Try
         End Function
 
-        Private Function TextBrick(c As XRControl, r As RectangleF) As Brick
+        Private Function TextBrick(c As XRControl, r As RectangleF, run As ReportRun) As Brick
             Dim pad = c.Padding
             Dim k = If(pad.Dpi > 0, c.RootDpi / pad.Dpi, 1.0F)
-            Dim b As New Brick With {.Kind = BrickKind.Text, .Rect = r, .Text = If(c.Text, ""), .Font = c.Font, .ForeColor = c.ForeColor,
+            Dim b As New Brick With {.Kind = BrickKind.Text, .Rect = r, .Text = MailMerge(c, If(c.Text, ""), run), .Font = c.Font, .ForeColor = c.ForeColor,
                 .BackColor = c.BackColor, .Borders = c.Borders, .BorderColor = c.BorderColor, .BorderWidth = c.BorderWidth,
                 .Alignment = c.TextAlignment, .WordWrap = c.WordWrap OrElse c.Multiline, .Angle = c.Angle, .Source = c,
                 .Padding = New RectangleF(pad.Left * k, pad.Top * k, pad.Right * k, pad.Bottom * k)}
@@ -310,6 +310,22 @@ Namespace DevExpress.XtraReports.UI
                 b.Text = If(CType(c, XRCheckBox).Checked, "☑ ", "☐ ") & b.Text
             End If
             Return b
+        End Function
+
+        ''' <summary>Mail merge: "[Field]" or "[Field!format]" in a control's own (unbound) text takes the current row's value; unknown fields stay.</summary>
+        Private Shared Function MailMerge(c As XRControl, text As String, run As ReportRun) As String
+            If run Is Nothing OrElse Not text.Contains("[") OrElse c.DataBindings("Text") IsNot Nothing OrElse c.ExpressionBindings.Any(Function(e) e.PropertyName = "Text") Then Return text
+            Return System.Text.RegularExpressions.Regex.Replace(text, "\[([^\[\]!]+)(?:!([^\[\]]*))?\]",
+                Function(m)
+                    Dim found As Boolean
+                    Dim r = run
+                    While r IsNot Nothing
+                        Dim v = ReportData.Value(r.CurrentRow, m.Groups(1).Value, found)
+                        If found Then Return FormatValue(c, v, m.Groups(2).Value)
+                        r = r.Parent
+                    End While
+                    Return m.Value
+                End Function)
         End Function
 
         ''' <summary>The height the text needs at the control's width, in report units.</summary>
@@ -378,7 +394,7 @@ Namespace DevExpress.XtraReports.UI
                     Dim saved = ApplyRules(cell, run)
                     Try
                         If Not cell.Visible Then Continue For
-                        Dim b = TextBrick(cell, New RectangleF(x + left, y + rowY, cw, rowH))
+                        Dim b = TextBrick(cell, New RectangleF(x + left, y + rowY, cw, rowH), run)
                         Dim need = If(cell.CanGrow, NeededHeight(cell, b), 0)
                         Dim inner As New BandOut()
                         If cell.Controls.Count > 0 Then need = Math.Max(need, RenderChildren(cell.Controls, run, x + left, y + rowY, inner))
