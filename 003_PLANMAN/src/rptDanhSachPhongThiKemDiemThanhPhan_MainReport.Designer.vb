@@ -55,6 +55,7 @@ Partial Class rptDanhSachPhongThiKemDiemThanhPhan_MainReport
         'Key
         '
         resources.ApplyResources(Key, "Key")
+        Key.Visible = False
         Key.Name = "Key"
         Key.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         '

@@ -49,6 +49,7 @@ Partial Class rptVELVORIA_DanhSachSinhVienDuThiKetThucHocPhan_MainReport
         'Key
         '
         resources.ApplyResources(Me.Key, "Key")
+        Me.Key.Visible = False
         Me.Key.Name = "Key"
         Me.Key.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         '

@@ -62,9 +62,14 @@ Public Class ExamOrganisationReportTests
             bars.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = item).PerformClick()
             Assert.True(Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Count() > before, String.Join(" | ", m.Seen))
         End Using
-        Dim texts = ExamOrganisationTests.PreviewTexts()
-        Assert.DoesNotContain(texts, Function(t) t.StartsWith("ID_"))
-        Return texts
+        ' The preview's bricks: none shows a column name of the table or the hidden room key of a main report.
+        Dim pf = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last()
+        Dim report = CType(pf.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(pf), DevExpress.XtraReports.UI.XtraReport)
+        pf.Close()
+        Dim bricks = report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).ToList()
+        Dim source = GetType(DevExpress.XtraPrinting.Brick).GetField("Source", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Assert.DoesNotContain(bricks, Function(b) b.Text.StartsWith("ID_") OrElse (TypeOf source.GetValue(b) Is DevExpress.XtraReports.UI.XRControl AndAlso CType(source.GetValue(b), DevExpress.XtraReports.UI.XRControl).Name = "Key"))
+        Return bricks.Select(Function(b) b.Text).ToList()
     End Function
 
     <Theory>
