@@ -251,6 +251,7 @@ Namespace DevExpress.XtraReports.UI
                 Breaks.Add(y + Height)
             Next
             Height += o.Height
+            If o.Kind = BandKind.Detail AndAlso o.DataRow IsNot Nothing Then PageRows.Add(o.DataRow)
         End Sub
     End Class
 End Namespace
