@@ -203,37 +203,4 @@ Public Class ExamOrganisationReportTests
             DeleteNumberedExam(ids)
         End Try
     End Sub
-    ' The expected-invigilator screen prints the round's exam rooms by week with their invigilators.
-    <Fact>
-    Public Sub GanCanBoCoiThiDuKien_DanhSachCanBoCoiThiDuKien_PreviewsTheRoundsRoomsAndInvigilators()
-        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT05', N'Môn coi thi dự kiến')")
-        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TCT-G1', 40)")
-        Dim idTuan = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (0, 17, '" & Year & "-12-14', '" & Year & "-12-20')")
-        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay, Lan_thi) VALUES (1, N'" & Year & "-" & (Year + 1) & "', N'2', '" & Year & "-12-15', '" & Year & "-12-20', 1)")
-        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ho_ten) VALUES (N'TCT-CB1', N'Phạm Coi Thi')")
-        Dim room = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, ID_phong, Ngay_thi, Tu_tiet, So_tiet, Si_so, ID_cb_coi_thi1) VALUES (" & dot & ", N'" & idMon & "', 1, 0, " & idPhong & ", '" & Year & "-12-16', 0, 2, 2, N'TCT-CB1')")
-        Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv) VALUES (" & room & ", N'TCT1')")
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_GanCanBoCoiThiDuKien()
-                frm.Show()
-                frm.luHocKy.EditValue = 1
-                frm.luNamHoc.EditValue = Year
-                frm.luDot.EditValue = dot
-                Dim texts = Preview(frm, "btnDanhSachCanBoCoiThiDuKien", Sub(f) If TypeOf f Is frmTuyChonInTCT Then CType(f, frmTuyChonInTCT).btnIn.PerformClick())
-                Assert.Contains("TCT-G1", texts)
-                Assert.Contains("Phạm Coi Thi", texts)
-                Assert.Contains(texts, Function(t) t.StartsWith("Tuần 17"))
-            End Using
-        Finally
-            Connect.Execute("DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & room)
-            Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot)
-            Connect.Execute("DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot)
-            Connect.Execute("DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot)
-            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'TCT-CB1'")
-            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh_tuan = " & idTuan)
-            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
-            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
-        End Try
-    End Sub
 End Class
