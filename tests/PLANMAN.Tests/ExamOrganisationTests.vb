@@ -264,4 +264,95 @@ Public Class ExamOrganisationTests
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
         End Try
     End Sub
+
+    ''' <summary>The exam list on the test term with the new exam focused (and ticked) and its room focused.</summary>
+    Private Shared Function OpenExam() As lorlaVia_ToChucThiDanhSach
+        Assert.True(Program.SignIn("admin"))
+        Dim frm As New lorlaVia_ToChucThiDanhSach()
+        frm.Show()
+        frm.luHocKy.EditValue = 1
+        frm.luNamHoc.EditValue = Year
+        CType(frm.grcDanhSach.DataSource, DataTable).Rows(0)("Chon") = True
+        frm.grvDanhSach.SelectRow(0)
+        frm.grvDanhSachPhong.SelectRow(0)
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub ToChucThiDanhSach_EditsTheExam_AddsARoomWithItsInvigilator_AndRenamesIt()
+        Dim ids = NewExam()
+        Try
+            Using frm = OpenExam()
+                Using m As New Modal(Sub(f)
+                                         Dim d = TryCast(f, lorlaVia_ToChucThiAddEdit)
+                                         If d Is Nothing Then Return
+                                         d.txtGhiChu.Text = "Thi tập trung"
+                                         d.btnLuu.PerformClick()
+                                     End Sub)
+                    frm.btnSuaToChucThi.PerformClick()
+                End Using
+                Assert.Equal("Thi tập trung", Connect.ExecuteScalar("SELECT Ghi_chu FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1)))
+                frm.grvDanhSach.SelectRow(0)
+                frm.grvDanhSachPhong.SelectRow(0)
+                Dim names As New Queue(Of String)({"P 2", "P 2B"})
+                Using m As New Modal(Sub(f)
+                                         Dim d = TryCast(f, lorlaVia_PhongThiAddEdit)
+                                         If d Is Nothing Then Return
+                                         d.txtTen_phong.Text = names.Dequeue()
+                                         d.txtSi_so.Text = "30"
+                                         d.luPhong.EditValue = ids(7)
+                                         d.luGiaoVien1.EditValue = "00000000-0000-0000-0000-000000000001"
+                                         d.btnLuu.PerformClick()
+                                     End Sub)
+                    frm.btnThemPhong.PerformClick()
+                    Dim rooms = CType(frm.grcDanhSachPhong.DataSource, DataTable)
+                    frm.grvDanhSachPhong.FocusedRowHandle = rooms.Rows.IndexOf(rooms.Select("Ten_phong = 'P 2'")(0))
+                    frm.btnSuaPhong.PerformClick()
+                End Using
+            End Using
+            Dim room = Connect.SelectTable("SELECT Ten_phong, ID_phong, ID_cb_coi_thi1 FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main = " & ids(1) & " AND ID_phong_thi <> " & ids(2))
+            Assert.Equal({"P 2B", CStr(ids(7)), "00000000-0000-0000-0000-000000000001"}, room.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CStr(v)))
+        Finally
+            DeleteExam(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ToChucThiDanhSach_LocksTheTickedExam_WhichThenCannotBeEdited_AndUnlocksIt()
+        Dim ids = NewExam()
+        Try
+            Using frm = OpenExam(), answer As New Dialogs("Yes")
+                frm.btnKhoaToChucThi.PerformClick()
+                Assert.True(CBool(Connect.ExecuteScalar("SELECT Locked FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1))))
+                frm.grvDanhSach.SelectRow(0)
+                frm.btnSuaToChucThi.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("đã khóa"))
+                CType(frm.grcDanhSach.DataSource, DataTable).Rows(0)("Chon") = True
+                frm.btnMoKhoaToChucThi.PerformClick()
+            End Using
+            Assert.False(CBool(Connect.ExecuteScalar("SELECT Locked FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1))))
+        Finally
+            DeleteExam(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ToChucThiDanhSach_RemovesTheTickedCandidate_ThenTheRoom_ThenTheExam()
+        Dim ids = NewExam()
+        Try
+            Using frm = OpenExam(), answer As New Dialogs("Yes")
+                CType(frm.grcDanhSachChiTiet.DataSource, DataTable).Select("ID_sv = 'TCT1'")(0)("Chon") = True
+                frm.btnXoaSinhVien.PerformClick()
+                Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1))))
+                frm.btnXoaPhong.PerformClick()
+                Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1))))
+                Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main = " & ids(1))))
+                frm.btnXoaToChucThi.PerformClick()
+                Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1))))
+                Assert.Equal(3, answer.Seen.Where(Function(x) x.Contains("Thành công")).Count())
+            End Using
+        Finally
+            DeleteExam(ids)
+        End Try
+    End Sub
 End Class
