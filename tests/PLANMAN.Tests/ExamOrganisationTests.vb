@@ -355,4 +355,32 @@ Public Class ExamOrganisationTests
             DeleteExam(ids)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ToChucThiDongTui_LocksAndUnlocksTheBags_ClearsThem_AndDeletesTheExam()
+        Dim ids = NewExam()
+        Connect.Execute("UPDATE MARK_TochucThiChiTiet_TC SET So_phach = N'A1', Tui_so = 4 WHERE ID_thi = " & ids(1))
+        Dim count = Function(where As String) CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " AND " & where))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiDongTui(), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.grvDanhSach.SelectRow(0)
+                frm.grvDanhSachPhong.SelectRow(0)
+                frm.cmdLock.PerformClick()
+                Assert.Equal(3, count("Locked_tui = 1"))
+                frm.cmdUnlock.PerformClick()
+                Assert.Equal(3, count("Locked_tui = 0"))
+                frm.grvDanhSachPhong.SelectRow(0)
+                frm.cmdXoaDongTui.PerformClick()
+                Assert.Equal(3, count("Tui_so = 0 AND So_phach = N'0'"))
+                frm.btnXoaToChucThi.PerformClick()
+                Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1))))
+            End Using
+        Finally
+            DeleteExam(ids)
+        End Try
+    End Sub
 End Class
