@@ -383,4 +383,44 @@ Public Class ExamOrganisationTests
             DeleteExam(ids)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ToChucThiChonPhong_MovesAClassExamToAnotherRoom_GivesItAnInvigilator_AndDeletesIt()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT06', N'Môn đổi phòng')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TCT-DP', 45, 1)")
+        Dim rooms = {"TCT-301", "TCT-302"}.Select(Function(p) NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'" & p & "', 40)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ho_ten) VALUES (N'9101', N'Đỗ Coi Thi')")
+        Dim idThi = NewId("INSERT INTO MARK_ToChucThi_NienChe (Hoc_ky, Nam_hoc, ID_mon, ID_lop, Cap_tiet, Dot_thi, Lan_thi, Ngay_thi) VALUES (1, N'" & NamHoc & "', " & idMon & ", " & idLop & ", N'1', 1, 1, '" & Year & "-06-12')")
+        Dim idCt = NewId("INSERT INTO Mark_ToChucThiChiTiet_NienChe (ID_thi, ID_phong) VALUES (" & idThi & ", " & rooms(0) & ")")
+        Dim focus = Sub(view As DevExpress.XtraGrid.Views.Grid.GridView, col As String, value As Object)
+                        view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).First(Function(r) Equals(CStr(view.GetRowCellValue(r, col)), CStr(value)))
+                    End Sub
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiChonPhong(), m As New Modal(Sub(f)
+                                                                              If TypeOf f Is lorlaVia_ToChucThi_NC_UpdatePhong Then focus(CType(f, lorlaVia_ToChucThi_NC_UpdatePhong).grvPhong_thi, "ID_phong", rooms(1)) : CType(f, lorlaVia_ToChucThi_NC_UpdatePhong).btnSave.PerformClick()
+                                                                              If TypeOf f Is lorlaVia_ToChucThi_NC_UpdateGV Then focus(CType(f, lorlaVia_ToChucThi_NC_UpdateGV).grvGiao_vien, "ID_cb", "9101") : CType(f, lorlaVia_ToChucThi_NC_UpdateGV).btnSave.PerformClick()
+                                                                              If f.Text = "Thông báo" AndAlso f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick()
+                                                                          End Sub)
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = Year
+                focus(frm.grvDanhSach, "ID_thi_ct", idCt)
+                frm.msCap_nhat_phong_thi.PerformClick()
+                Assert.Equal(rooms(1), CInt(Connect.ExecuteScalar("SELECT ID_phong FROM Mark_ToChucThiChiTiet_NienChe WHERE ID_thi_ct = " & idCt)))
+                frm.msCap_nhat_gv.PerformClick()
+                Assert.Equal("9101", Connect.ExecuteScalar("SELECT ID_giao_vien FROM Mark_ToChucThiChiTiet_NienChe WHERE ID_thi_ct = " & idCt))
+                frm.btnXoa_TCT.PerformClick()
+                Assert.Contains(m.Seen, Function(s) s.Contains("xóa Tổ chức thi thành công"))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_ToChucThi_NienChe WHERE ID_thi = " & idThi)))
+        Finally
+            Connect.Execute("DELETE FROM Mark_ToChucThiChiTiet_NienChe WHERE ID_thi = " & idThi)
+            Connect.Execute("DELETE FROM MARK_ToChucThi_NienChe WHERE ID_thi = " & idThi)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'9101'")
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong IN (" & rooms(0) & ", " & rooms(1) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+        End Try
+    End Sub
 End Class
