@@ -2026,6 +2026,7 @@ CREATE TABLE dbo.[STU_DanhSachKhongThi] (
     [ID_mon] INT,
     [ID_sv] NVARCHAR(50),
     [Ky_phu] BIT DEFAULT 0,
+    [Ly_do] NVARCHAR(500),
     [Ly_do_hoc_phi] NVARCHAR(500),
     [Nam_hoc] NVARCHAR(200)
 )

@@ -423,4 +423,40 @@ Public Class ExamOrganisationTests
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
         End Try
     End Sub
+
+    ' The note scans of the exam list write each candidate's exam note: TCT1 retakes the subject without a
+    ' paid retake fee (NHPHL), TCT2 owes fees (NHP), TCT3 is a resit candidate (type 1) absent for illness.
+    <Theory>
+    <InlineData("btnQuetGhiChuThi", "NHPHL|NHP|Ốm")>
+    <InlineData("btnQuetGhiChuThi_HocTap", "||Ốm")>
+    <InlineData("btnQuetGhiChuThi_HocPhi", "|NHP|")>
+    <InlineData("btnQuetGhiChuThi_LePhi", "|| NLP")>
+    <InlineData("btnQuetGhiChuThi_hocphihoclai", "NHPHL||")>
+    Public Sub ToChucThiDanhSach_ScanItem_WritesTheCandidatesExamNotes(item As String, notes As String)
+        Dim ids = NewExam()
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky) VALUES (" & ids(0) & ", 9046)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & monTc & ", N'TCT-HL')")
+        Connect.Execute("UPDATE MARK_TochucThiChiTiet_TC SET ID_loai_doi_tuong_thi = CASE WHEN ID_sv = N'TCT3' THEN 1 ELSE 0 END WHERE ID_thi = " & ids(1))
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_lop_tc, ID_sv, Hoc_lai, Hoc_phi_theo_hoc_phan, Chot_hp, Locked_DuocThu, Duyet, Huy_dang_ky) VALUES (" & lopTc & ", N'TCT1', 1, 500000, 1, 1, 1, 0)")
+        Connect.Execute("INSERT INTO ACC_TongHopCongNoHocPhi (ID_sv, Thieu_thua) VALUES (N'TCT2', 800000)")
+        Connect.Execute("INSERT INTO STU_DanhSachKhongThi (Hoc_ky, Nam_hoc, ID_mon, ID_sv, Ly_do, Ly_do_hoc_phi) VALUES (1, N'" & NamHoc & "', " & ids(0) & ", N'TCT3', N'Ốm', N'')")
+        Try
+            Using frm = OpenExam(), m As New Modal(Sub(f)
+                                                      Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                      If box IsNot Nothing Then box.Text = Date.Today.ToShortDateString()
+                                                      If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick()
+                                                  End Sub)
+                frm.BarManager1.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = item).PerformClick()
+            End Using
+            Dim written = Connect.SelectTable("SELECT Ghi_chu_thi FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " ORDER BY ID_sv")
+            Assert.Equal(notes, String.Join("|", written.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString())))
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachKhongThi WHERE ID_sv = N'TCT3'")
+            Connect.Execute("DELETE FROM ACC_TongHopCongNoHocPhi WHERE ID_sv = N'TCT2'")
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            DeleteExam(ids)
+        End Try
+    End Sub
 End Class
