@@ -52,6 +52,7 @@ Partial Class rptVELVORIA_BangPhanCongCanBoCoiThi_MainReport
         '
         resources.ApplyResources(Me.Key, "Key")
         Me.Key.Name = "Key"
+        Me.Key.Visible = False
         Me.Key.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         '
         'XrSubreport1

@@ -1,0 +1,243 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The reports the exam schedule by round (lorlaVia_XepLichThiTheoDot) prints: each print bar item shows its
+' report with the room, subject, supervisors and candidate of a round made here.
+<Collection("Program")>
+Public Class ExamScheduleReportTests
+    Private Shared ReadOnly Year As Integer = Date.Now.Year + 4
+    Private Shared ReadOnly NamHoc As String = Year & "-" & (Year + 1)
+    Private Shared ReadOnly Ngay As String = Year & "-12-18"
+
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ''' <summary>A round with one subject in room P 1 (room XLT-101, supervisors XLTGV1/2) and one candidate XLT1 of
+    ''' class XLT-LOP and credit class XLT-LHP; returns the ids of what it made (by table name).</summary>
+    Private Shared Function NewRound(thucHanh As Integer) As Dictionary(Of String, Integer)
+        Dim d As New Dictionary(Of String, Integer)
+        d("dmKhoa") = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa XLT')")
+        d("dmBoMon") = NewId("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn XLT', " & d("dmKhoa") & ")")
+        d("dmMonHoc") = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XLT01', N'Môn lịch thi', " & d("dmBoMon") & ")")
+        d("dmCoSoDaoTao") = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'XLTCS', N'Cơ sở XLT')")
+        d("dmLoaiPhong") = NewId("INSERT INTO dmLoaiPhong (Ten_loai_phong, Thuc_hanh) VALUES (N'Giảng đường XLT', " & thucHanh & ")")
+        d("dmChuyenNganh") = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành XLT', 0)")
+        d("dmHinhThucThi") = NewId("INSERT INTO dmHinhThucThi (Ky_hieu, Ten_hinh_thuc, So_phut_thi) VALUES (N'TLX', N'Tự luận XLT', 90)")
+        d("dmPhongHoc") = NewId("INSERT INTO dmPhongHoc (So_phong, ID_co_so, ID_loai_phong, ID_hinh_thuc, Suc_chua, Suc_chua_thi) VALUES (N'XLT-101', " & d("dmCoSoDaoTao") & ", " & d("dmLoaiPhong") & ", " & d("dmHinhThucThi") & ", 40, 40)")
+        d("HR_DM_DONVIQUANLY") = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ma_dv, Ten_dv) VALUES (N'XLTDV', N'Đơn vị XLT')")
+        For Each gv In {"XLTGV1|Giám Thị Một", "XLTGV2|Giám Thị Hai"}
+            Dim p = gv.Split("|"c)
+            Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_dv, ID_bm, Active) VALUES (N'" & p(0) & "', N'" & p(0) & "', N'" & p(1) & "', " & d("HR_DM_DONVIQUANLY") & ", " & d("dmBoMon") & ", 1)")
+        Next
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (91, N'Ca XLT')")
+        d("gio1") = NewId("INSERT INTO dmGioThi (Ca, Thu_tu_ca, Tiet, Gio_bat_dau, Gio_bat_dau_code, Gio_ket_thuc, Gio_ket_thuc_code, TimeStart, TimeEnd) VALUES (91, 1, 1, N'07:00', N'070000', N'07:45', N'074500', '07:00', '07:45')")
+        d("gio2") = NewId("INSERT INTO dmGioThi (Ca, Thu_tu_ca, Tiet, Gio_bat_dau, Gio_bat_dau_code, Gio_ket_thuc, Gio_ket_thuc_code, TimeStart, TimeEnd) VALUES (91, 1, 2, N'07:45', N'074500', N'08:30', N'083000', '07:45', '08:30')")
+        d("PLAN_KeHoachNam") = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        d("PLAN_KeHoachTuan") = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & d("PLAN_KeHoachNam") & ", 16, '" & Year & "-12-15', '" & Year & "-12-21')")
+        d("PLAN_HocKyDangKy_TC") = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & NamHoc & "', 1)")
+        d("PLAN_MonTinChi_TC") = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & d("dmMonHoc") & ", " & d("PLAN_HocKyDangKy_TC") & ", 3)")
+        d("PLAN_LopTinChi_TC") = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & d("PLAN_MonTinChi_TC") & ", N'XLT-LHP', 0)")
+        d("STU_Lop") = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, ID_khoa, ID_co_so_dt, ID_chuyen_nganh, Ra_truong) VALUES (N'XLT-LOP', 47, " & d("dmKhoa") & ", " & d("dmCoSoDaoTao") & ", " & d("dmChuyenNganh") & ", 0)")
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (N'XLT1', N'XLT1', N'Phạm Thí Sinh', '2005-03-04')")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (N'XLT1', " & d("STU_Lop") & ")")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Id_lop) VALUES (N'XLT1', " & d("PLAN_LopTinChi_TC") & ", " & d("STU_Lop") & ")")
+        d("TCT_DotThi") = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Mo_ta, Tu_ngay, Den_ngay, Lan_thi) VALUES (1, N'" & NamHoc & "', N'8', N'Đợt XLT', '" & Year & "-12-15', '" & Year & "-12-21', 1)")
+        Dim dot = d("TCT_DotThi"), mon = d("dmMonHoc")
+        Connect.Execute("INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, isGen) VALUES (" & dot & ", N'" & mon & "', 1, 0, 1)")
+        Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, So_tin_chi, ID_lop_tc, ID_hinh_thuc, Khoa_hocs) VALUES (" & dot & ", " & mon & ", 1, 0, 3, " & d("PLAN_LopTinChi_TC") & ", " & d("dmHinhThucThi") & ", N'47')")
+        d("TCT_DotThi_Phong") = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, ID_phong, ID_co_so, Ngay_thi, Tu_tiet, So_tiet, Si_so, ID_cb_coi_thi1, ID_cb_coi_thi2, Ten_lops, Ten_lop_hps, Khoa_hocs, ID_lop_tcs) VALUES (" &
+                                      dot & ", N'" & mon & "', 1, 0, N'P 1', " & d("dmPhongHoc") & ", " & d("dmCoSoDaoTao") & ", '" & Ngay & "', 1, 2, 1, N'XLTGV1', N'XLTGV2', N'XLT-LOP', N'XLT-LHP', N'47', N'" & d("PLAN_LopTinChi_TC") & "')")
+        Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv, SBD) VALUES (" & d("TCT_DotThi_Phong") & ", N'XLT1', N'001')")
+        d("MARK_TochucThi_TC") = NewId("INSERT INTO MARK_TochucThi_TC (Hoc_ky, Nam_hoc, ID_mon, Lan_thi, Dot_thi, Ngay_thi, ID_dot_thi, Khoa_hoc) VALUES (1, N'" & NamHoc & "', " & mon & ", 1, 1, '" & Ngay & "', " & dot & ", 47)")
+        d("MARK_ToChucThiPhong_TC") = NewId("INSERT INTO MARK_ToChucThiPhong_TC (ID_thi_main, ID_phong, Ten_phong, Ngay_thi, Tu_tiet, ID_dot_thi_phong) VALUES (" & d("MARK_TochucThi_TC") & ", " & d("dmPhongHoc") & ", N'P 1', '" & Ngay & "', 1, " & d("TCT_DotThi_Phong") & ")")
+        Connect.Execute("INSERT INTO MARK_TochucThiChiTiet_TC (ID_thi, ID_sv, ID_phong_thi, So_bao_danh) VALUES (" & d("MARK_TochucThi_TC") & ", N'XLT1', " & d("MARK_ToChucThiPhong_TC") & ", N'001')")
+        Return d
+    End Function
+
+    Private Shared Sub DeleteRound(d As Dictionary(Of String, Integer))
+        Dim dot = d("TCT_DotThi")
+        Connect.Execute("DELETE FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & d("MARK_TochucThi_TC"))
+        For Each t In {"TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & d("TCT_DotThi_Phong"), "TCT_DotThi_Phong WHERE ID_dot_thi = " & dot, "TCT_DotThi_Mon WHERE ID_dot_thi = " & dot,
+                       "TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot, "STU_DanhSachLopTinChi WHERE ID_sv = N'XLT1'", "STU_DanhSach WHERE ID_sv = N'XLT1'",
+                       "STU_HoSoSinhVien WHERE ID_sv = N'XLT1'", "PLAN_GiaoVien WHERE ID_cb IN (N'XLTGV1', N'XLTGV2')", "dmGioThi WHERE ID IN (" & d("gio1") & ", " & d("gio2") & ")", "dmCaHoc WHERE Ca = 91"}
+            Connect.Execute("DELETE FROM " & t)
+        Next
+        For Each k In {"MARK_ToChucThiPhong_TC|ID_phong_thi", "MARK_TochucThi_TC|ID_thi", "TCT_DotThi|ID_dot_thi", "STU_Lop|ID_lop", "PLAN_LopTinChi_TC|ID_lop_tc", "PLAN_MonTinChi_TC|ID_mon_tc",
+                       "PLAN_HocKyDangKy_TC|Ky_dang_ky", "PLAN_KeHoachTuan|ID_kh_tuan", "PLAN_KeHoachNam|ID_kh", "HR_DM_DONVIQUANLY|ID_dv", "dmPhongHoc|ID_phong", "dmHinhThucThi|ID_hinh_thuc",
+                       "dmLoaiPhong|ID_loai_phong", "dmChuyenNganh|ID_chuyen_nganh", "dmCoSoDaoTao|ID_co_so", "dmMonHoc|ID_mon", "dmBoMon|ID_bm", "dmKhoa|ID_khoa"}
+            Dim p = k.Split("|"c)
+            Connect.Execute("DELETE FROM " & p(0) & " WHERE " & p(1) & " = " & d(p(0)))
+        Next
+    End Sub
+
+    ''' <summary>Opens the schedule on a new round (its room a computer room when thucHanh is 1), runs the body, removes the round.</summary>
+    Private Shared Sub WithSchedule(body As Action(Of lorlaVia_XepLichThiTheoDot, Dictionary(Of String, Integer)), Optional thucHanh As Integer = 0)
+        Dim d = NewRound(thucHanh)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_XepLichThiTheoDot()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = d("TCT_DotThi")
+                body(frm, d)
+            End Using
+        Finally
+            DeleteRound(d)
+        End Try
+    End Sub
+
+    ''' <summary>Presses a print item, answering its option dialog (act, then its button); returns the texts of the preview it shows.</summary>
+    Private Shared Function Press(item As DevExpress.XtraBars.BarItem, Optional button As String = "In", Optional act As Action(Of Form) = Nothing) As List(Of String)
+        Using m As New ModalForms(act, button)
+            item.PerformClick()
+            Assert.DoesNotContain(m.Seen, Function(s) s.StartsWith("Thông báo"))
+        End Using
+        Dim f = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last()
+        Dim texts = ModalForms.PreviewTexts(f).ToList()
+        f.Close()
+        Return texts
+    End Function
+
+    <Fact>
+    Public Sub InDanhSachLichThiGiaoVien_ListsTheRoomsWithTheirFirstSupervisorAndRowNumber()
+        WithSchedule(Sub(frm, d)
+                         Dim t = Press(frm.btnInDanhSachLichThiGiaoVien)
+                         Assert.Equal({"1", "XLT01", "Môn lịch thi", "47", "XLT-LOP", "XLTCS", "1", "4", "16", "18/12/" & Year, "07:00", "XLT-101", "Giám Thị Một"}, t.SkipWhile(Function(x) x <> "Đợt XLT").Skip(1).Take(13))
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InDanhSachLichPhanCongGiaoVien_ListsTheRoomsWithBothSupervisorsAndMinutes()
+        WithSchedule(Sub(frm, d) Assert.Equal({"90", "XLT01", "Môn lịch thi -Mã đề 1", "Tự luận XLT", "P 1", "1", "Giám Thị Một", "Giám Thị Hai"}, Press(frm.btnInDanhSachLichPhanCongGiaoVien).SkipWhile(Function(x) x <> "07:00 - 08:30").Skip(1).Take(8)))
+    End Sub
+
+    <Fact>
+    Public Sub DanhSachPhanCongCanBoCoiThi_PrintsADayOfTheCampus()
+        WithSchedule(Sub(frm, d)
+                         Dim t = Press(frm.btnDanhSachPhanCongCanBoCoiThi)
+                         Assert.Contains("ĐỊA ĐIỂM THI CƠ SỞ XLT", t)
+                         Assert.Contains("Giám Thị Hai", t)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InLichThiTheoLopTinChi_ListsTheRoomsCreditClass()
+        WithSchedule(Sub(frm, d)
+                         Dim t = Press(frm.btnInLichThiTheoLopTinChi)
+                         Assert.Contains("KẾT THÚC HỌC PHẦN HỌC KỲ 1 NĂM HỌC " & NamHoc & " (KHÓA TS NĂM 47)", t)
+                         Assert.Contains("XLT-LHP", t)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BienBanXacNhanCoiThi_PrintsARowPerSupervisor_NotTheDayKey()
+        WithSchedule(Sub(frm, d)
+                         Dim t = Press(frm.btnBienBanXacNhanCoiThi)
+                         Assert.Contains("Giám Thị Một", t)
+                         Assert.Contains("Giám Thị Hai", t)
+                         Assert.DoesNotContain("12-18-" & Year, t)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InLichThiTheoTuan_PrintsTheWeek()
+        WithSchedule(Sub(frm, d) Assert.Contains("Tuần 16 (15 - 21/12/" & Year & ")", Press(frm.btnInLichThiTheoTuan)))
+    End Sub
+
+    <Fact>
+    Public Sub InBangPhanCongCanBoCoiThi_PrintsTheSessionsSupervisors_NotItsKey()
+        WithSchedule(Sub(frm, d)
+                         Dim t = Press(frm.btnInBangPhanCongCanBoCoiThi)
+                         Assert.Contains("Giám Thị Hai", t)
+                         Assert.DoesNotContain("12-18-" & Year & "-1", t)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TongHopSoLuongCanBoCoiThiTheoGio_CountsEachSupervisorsSessions()
+        WithSchedule(Sub(frm, d) Assert.Equal({"XLTGV1", "Giám Thị Một", "Đơn vị XLT", "1"}, Press(frm.btnTongHopSoLuongCanBoCoiThiTheoGio).SkipWhile(Function(x) x <> "XLTGV1").Take(4)))
+    End Sub
+
+    <Fact>
+    Public Sub TongHopSoLuongDuThiTheoKhoa_CountsTheFacultysCandidates()
+        WithSchedule(Sub(frm, d)
+                         Dim t = Press(frm.btnTongHopSoLuongDuThiTheoKhoa)
+                         Assert.Contains("Khoa XLT", t)
+                         Assert.Equal("1", t.SkipWhile(Function(x) x <> "Số SV dự thi thực tế").ElementAt(1))
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BienBanGiamSatLamDePhongMay_PrintsTheComputerRoom()
+        WithSchedule(Sub(frm, d) Assert.Contains("XLT-101", Press(frm.btnBienBanGiamSatLamDePhongMay)), 1)
+    End Sub
+
+    <Fact>
+    Public Sub BienBanCoiThiPhongMay_PrintsTheComputerRoomsSupervisors()
+        WithSchedule(Sub(frm, d) Assert.Contains("Giám Thị Một", Press(frm.btnBienBanCoiThiPhongMay)), 1)
+    End Sub
+
+    <Fact>
+    Public Sub LichThiPhongMay_PrintsTheComputerRoomsSubject()
+        WithSchedule(Sub(frm, d) Assert.Contains("Môn lịch thi", Press(frm.btnLichThiPhongMay)), 1)
+    End Sub
+
+    <Fact>
+    Public Sub InDanhSachLichChuanDauRa_PrintsTheRoundsSubject()
+        WithSchedule(Sub(frm, d) Assert.Contains("01 Môn lịch thi - Mã đề 1", Press(frm.btnInDanhSachLichChuanDauRa)))
+    End Sub
+
+    <Fact>
+    Public Sub TongHopLichThiKetThuc_CountsTheCandidatesOfTheSubject()
+        WithSchedule(Sub(frm, d)
+                         Dim t = Press(frm.btnTongHopLichThiKetThuc)
+                         Assert.Contains("Môn lịch thi", t)
+                         Assert.Contains("XLT-LOP", t)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TongHopSoLuongCoiThiCBCT_CountsTheDaysRoomsAndSupervisors()
+        WithSchedule(Sub(frm, d) Assert.Equal({"1", "1", "1"}, Press(frm.btnTongHopSoLuongCoiThiCBCT).SkipWhile(Function(x) Not x.EndsWith("/" & Year)).Skip(1).Take(3)))
+    End Sub
+
+    <Fact>
+    Public Sub BRARATOR_InLichKiemTraKetThucDuKien_PrintsTheSupervisors()
+        WithSchedule(Sub(frm, d)
+                         Dim t = Press(frm.btnBRARATOR_InLichKiemTraKetThucDuKien)
+                         Assert.Contains("Giám Thị Một", t)
+                         Assert.Contains("Giám Thị Hai", t)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub VELVORIA_TongHopGioCoiThiChiTiet_PrintsTheChosenRoundsRooms()
+        WithSchedule(Sub(frm, d)
+                         Dim t = Press(frm.btnVELVORIA_TongHopGioCoiThiChiTiet, "Xác nhận", Sub(f)
+                                                                                              Dim o = CType(f, frmTuyChonDotThi)
+                                                                                              o.luHocKy.EditValue = 1
+                                                                                              o.luNamHoc.EditValue = Year
+                                                                                              o.luDot.EditValue = d("TCT_DotThi")
+                                                                                          End Sub)
+                         Assert.Contains("Giám Thị Hai", t)
+                         Assert.Contains("XLT-101", t)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub VELVORIA_DanhSachCanBoCoiThiDuKien_PrintsTheDaysSupervisors()
+        WithSchedule(Sub(frm, d) Assert.Contains("Giám Thị Một", Press(frm.btnVELVORIA_DanhSachCanBoCoiThiDuKien)))
+    End Sub
+
+    <Fact>
+    Public Sub VELVORIA_InDanhSachThiLai_ListsTheRoomsCandidates_NotTheRoomKey()
+        WithSchedule(Sub(frm, d)
+                         Dim t = Press(frm.btnVELVORIA_InDanhSachThiLai)
+                         Assert.Equal({"XLT1", "Phạm Thí", "Sinh", "XLT-LOP"}, t.SkipWhile(Function(x) x <> "XLT1").Take(4))
+                         Assert.DoesNotContain(t, Function(x) Guid.TryParse(x, Nothing))
+                     End Sub)
+    End Sub
+End Class
