@@ -18,7 +18,7 @@ Public Class rptIXLAVIO_DanhSachTruongNhomTruongDoan
         ' The TTCS and TenCoSo cells merge equal adjacent values, so rows must be sorted by
         ' facility.
         STT.DataBindings.Add("Text", DataSource, "TTCS")
-        TenCoSo.DataBindings.Add("Text", DataSource, "TenCoSo")
+        TenCoSo.DataBindings.Add("Text", DataSource, "Ten_co_so")
         STT1.DataBindings.Add("Text", DataSource, "TTSV")
         HoTen.DataBindings.Add("Text", DataSource, "Ho_ten")
         Lop.DataBindings.Add("Text", DataSource, "Ten_lop")

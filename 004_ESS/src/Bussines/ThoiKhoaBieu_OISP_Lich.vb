@@ -121,7 +121,7 @@ Namespace ESS.Bussines
         ' The credit classes of the scope, one row each as the simple timetable edits them: the class's fields, the dates of its
         ' sessions and one column Thu_0..Thu_6 per day holding its sessions then as "from-to,room", joined by ";".
         Public Function LoadThoiKhoaBieu_TheoPhamVi() As DataTable
-            Dim dt As DataTable = Q("SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.STT_lop, l.Ten_lop_hp AS Ten_lop_tc, l.So_sv_max, l.Ghi_chu, l.ID_cb, l.Hoc_ky_vao_diem, l.Nam_hoc_vao_diem, " &
+            Dim dt As DataTable = Q("SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.ID_mon_tc, l.STT_lop, l.Ten_lop_hp AS Ten_lop_tc, l.So_sv_max, l.Ghi_chu, l.ID_cb, l.Hoc_ky_vao_diem, l.Nam_hoc_vao_diem, " &
                 "l.isHien_thi_tren_cong, l.ID_dts, l.ID_lops, dm.Ky_hieu, dm.Ten_mon, dm.Ten_viet_tat, m.So_tin_chi, dm.ID_bm, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so " &
                 "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop",

@@ -1,0 +1,197 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Reports printed by the class-opening screen (frmMoLopVaPhanPhong, menu 301) and the student list of the simple timetable.
+<Collection("Program")>
+Public Class ClassOpeningReportTests
+    Private Const Sv As String = "00000000-0000-0000-0000-00000000f0a1", Gv As String = "00000000-0000-0000-0000-00000000f0c1"
+
+    ' The timetable fixture's credit class (term 1 of 2031) taught by a lecturer in a room of a training site, with one approved
+    ' student of its class; returns plan ids, credit class ids and the site.
+    Private Shared Function Make() As Integer()()
+        Dim ids = TimetableGridTests.MakePlan(2031)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim cs = CInt(Connect.ExecuteScalar("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'CS-F', N'Bệnh viện thử') SELECT @@IDENTITY"))
+        Dim cn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành thử') SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO dmBoMon (ID_bm, Ma_bo_mon, Bo_mon) VALUES (9071, N'BM-F', N'Bộ môn thử')")
+        Connect.Execute("UPDATE dmMonHoc SET ID_bm = 9071 WHERE ID_mon = " & tc(1))
+        Connect.Execute("UPDATE dmPhongHoc SET ID_co_so = " & cs & ", isNgoai_tinh = 1 WHERE ID_phong = " & tc(4))
+        Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & ", Nien_khoa = N'2031-2035' WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Dien_thoai, Active) VALUES (N'" & Gv & "', N'GV-F', N'Giảng viên thử', N'0900', 1)")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & Gv & "' WHERE ID_lop_tc = " & tc(3))
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_cb = N'" & Gv & "' WHERE ID_lop_tc = " & tc(3))
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (N'" & Sv & "', N'SV-F', N'Nguyễn Văn Thử', '2010-05-06')")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & Sv & "', " & ids(4) & ", 0)")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'" & Sv & "', " & tc(3) & ", 1, 0, 0, 0)")
+        Return New Integer()() {ids, tc, New Integer() {cs, cn}}
+    End Function
+
+    Private Shared Sub Drop(d As Integer()())
+        Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & Sv & "'")
+        Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'" & Sv & "'")
+        Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'" & Sv & "'")
+        Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & Gv & "'")
+        Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = 9071")
+        Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & d(2)(0))
+        Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & d(2)(1))
+        TimetableScreenTests.DropCreditClass(d(1))
+        TimetableGridTests.DropPlan(d(0))
+    End Sub
+
+    ' The class-opening screen on the fixture's term with its credit class ticked.
+    Private Shared Function Open(d As Integer()()) As frmMoLopVaPhanPhong
+        Assert.True(Program.SignIn("admin"))
+        Dim frm As New frmMoLopVaPhanPhong()
+        frm.Show()
+        Application.DoEvents()
+        frm.cmbNamHoc.SelectedValue = 2031
+        frm.cmbHocKy.SelectedValue = 1
+        frm.luDot.EditValue = d(1)(0)
+        frm.btnReload.PerformClick()
+        Dim v = frm.bgrvDanhSach
+        v.SetRowCellValue(Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = d(1)(3)), "Chon", True)
+        Return frm
+    End Function
+
+    ' The preview the last button opened, as its texts without blanks.
+    Private Shared Function Printed() As List(Of String)
+        Return TimetableGridTests.ReportTexts().Where(Function(t) t <> "").ToList()
+    End Function
+
+    <Fact>
+    Public Sub MoLopVaPhanPhong_ClassListsPrintTheTermsCreditClassWithItsLecturer()
+        Dim d = Make()
+        Dim school = mdlCommon.gMa_truong
+        Try
+            Using answer As New TimetableGridTests.Modals(), frm = Open(d)
+                For Each b In {frm.btnDanhSachLopTinChi, frm.btnDanhSachLopHocPhanDuKienMo, frm.btnDanhSachLopTinChiKemTheoGio}
+                    b.PerformClick()
+                    Dim t = Printed()
+                    Assert.Contains("HỌC KỲ 01 NĂM HỌC 2031-2032", t)
+                    Assert.Equal({"TKB-TC.1", "Môn tín chỉ TKB", "TKB-TC", "1", "TKB-L1", "BM-F", "GV-F", "Giảng viên thử", "1"}, t.SkipWhile(Function(x) x <> "TKB-TC.1").Take(9))
+                Next
+                frm.btnDanhSachLopTinChiKhongGv.PerformClick()
+                Assert.Equal({"TKB-TC.1", "Môn tín chỉ TKB", "TKB-TC", "TKB-L1", "Ấn định danh sách có :1"}, Printed().SkipWhile(Function(x) x <> "TKB-TC.1"))
+                frm.btnDanhSachLopHocPhan_TKB_BELTAREX.PerformClick()
+                Assert.Equal({"Môn tín chỉ TKB (TKB-TC)", "TKB-TC", "TKB-TC.1", "Giảng viên thử", "T3,1-3,P-TKB", "1-2"}, Printed().SkipWhile(Function(x) x <> "Môn tín chỉ TKB (TKB-TC)"))
+                For Each s In {"BELTAREX:/TKB-XYZ", "HNMU:/TB-ABC"}
+                    mdlCommon.gMa_truong = s.Split(":"c)(0)
+                    frm.btnThoiKhoaBieuLopTinChi.PerformClick()
+                    Dim t = Printed()
+                    Assert.Equal("Số:            " & s.Split(":"c)(1), t(0))
+                    Assert.Equal({"Môn tín chỉ TKB", "TKB-TC.1", "Giảng viên thử", "P-TKB", "Thứ 3(T1-3)"}, t.SkipWhile(Function(x) x <> "Môn tín chỉ TKB").Take(5))
+                Next
+            End Using
+        Finally
+            mdlCommon.gMa_truong = school
+            Drop(d)
+        End Try
+    End Sub
+
+    ' The internship forms (class type 1 hospital, 2 graduation, 3 community) print the class at its room's training site.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_InternshipFormsPrintTheClassAtItsTrainingSite()
+        Dim d = Make()
+        Connect.Execute("INSERT INTO dmChucDanhSinhVien (ID_chuc_danh, Chuc_danh) VALUES (9061, N'Nhóm trưởng')")
+        Connect.Execute("UPDATE STU_DanhSachLopTinChi SET ID_chuc_danh = 9061 WHERE ID_sv = N'" & Sv & "'")
+        Try
+            Using answer As New TimetableGridTests.Modals(), frm = Open(d)
+                Dim forms = {(1, frm.btnMauDangKySinhVienTTBV, "Bệnh viện thử|TKB-TC.1|2 tuần, từ ngày 04/09 đến ngày 11/09"),
+                             (1, frm.btnSoLuongSinhVienTTBVTaiMoiCS, "SỐ LƯỢNG SINH VIÊN THỰC TẬP TẠI BỆNH VIỆN THỬ|TKB-TC.1"),
+                             (1, frm.btnMauDangKyGiangVienHDLS, "Bệnh viện thử|Giảng viên thử|Từ 04/09/2031 đến 11/09/2031"),
+                             (1, frm.btnDanhSachGiangVienHDLSTaiMoiCS, "HƯỚNG DẪN LÂM SÀNG TẠI BỆNH VIỆN THỬ|Giảng viên thử|0900"),
+                             (1, frm.btnTongHopSinhVienTTBVTatCaCoSo, "Bệnh viện thử|Tháng 9"),
+                             (3, frm.btnMauDangKySinhVienTTCD, "Bệnh viện thử|TKB-TC.1"),
+                             (3, frm.btnSoLuongSinhVienTTCDTaiMoiCS, "BỆNH VIỆN THỬ|TKB-TC.1"),
+                             (3, frm.btnTongHopSinhVienTTCDTatCaCoSo, "Bệnh viện thử"),
+                             (2, frm.btnMauDangKySinhVienTTTN, "Bệnh viện thử|TKB-TC.1"),
+                             (2, frm.btnSoLuongSinhVienTTTNTaiMoiCS, "SỐ LƯỢNG SINH VIÊN THỰC TẾ TỐT NGHIỆP TẠI BỆNH VIỆN THỬ|TKB-TC.1"),
+                             (2, frm.btnDanhSachSinhVienThucTap, "Bệnh viện thử|P-TKB|Nguyễn Văn Thử|TKB-L1"),
+                             (2, frm.btnDanhSachSinhVienThucTapTaiCoSo, "THỰC TẾ TỐT NGHIỆP TẠI BỆNH VIỆN THỬ|Nguyễn Văn Thử"),
+                             (2, frm.btnTongHopSinhVienTTTNTatCaCoSo, "Bệnh viện thử|Chuyên ngành thử|TKB-L1"),
+                             (2, frm.btnDanhSachSinhVienThucTapTaiCoSo_TruongDoan, "Bệnh viện thử|Nguyễn Văn Thử|TKB-L1")}
+                For Each f In forms
+                    Connect.Execute("UPDATE PLAN_LopTinChi_TC SET Loai_lop = " & f.Item1 & " WHERE ID_lop_tc = " & d(1)(3))
+                    f.Item2.PerformClick()
+                    Dim t = Printed()
+                    For Each x In f.Item3.Split("|"c)
+                        Assert.True(t.Contains(x), f.Item2.Name & " lacks " & x & ": " & String.Join(" ¦ ", t))
+                    Next
+                Next
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM dmChucDanhSinhVien WHERE ID_chuc_danh = 9061")
+        End Try
+    End Sub
+
+    ' The attendance lists are workbooks of one sheet per ticked class, split into the number of columns typed.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_AttendanceListsSaveASheetPerClass()
+        Dim d = Make()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "F-DiemDanh.xlsx")
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+                                                              Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                                              If box IsNot Nothing Then box.Text = file
+                                                              Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) {"Save", "OK"}.Contains(b.Text.Replace("&", "")))
+                                                              If ok Is Nothing OrElse (box Is Nothing AndAlso f.Text <> "Nhập") Then Return False
+                                                              ok.PerformClick()
+                                                              Return True
+                                                          End Function), frm = Open(d)
+                For Each b In {frm.btnDanhSachDiemDanh, frm.btnDanhSachDiemDanhVALLALIN}
+                    IO.File.Delete(file)
+                    b.PerformClick()
+                    Using book As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                        Dim sheet = book.Workbook.Worksheets.Single()
+                        Assert.Equal("TKB-TC.1", sheet.Name)
+                        Dim cells = sheet.Cells.Select(Function(c) c.Text).ToList()
+                        Assert.Contains("SV-F", cells)
+                        Assert.Contains("Thử", cells)
+                    End Using
+                Next
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Drop(d)
+        End Try
+    End Sub
+
+    ' The simple timetable's class window (Xem thông tin lớp tín chỉ) prints the class's student lists.
+    <Fact>
+    Public Sub XepThoiKhoaBieuDonGian_ClassWindowPrintsItsStudentLists()
+        Dim d = Make()
+        Dim lists As New Dictionary(Of String, List(Of String)), rows = -1
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim w = TryCast(f, frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien)
+                                                              If w Is Nothing Then Return False
+                                                              rows = w.grvDanhSach.DataRowCount
+                                                              For Each b In {w.btnDanhSachLopTinChi, w.btnDanhSachDiemDanh, w.btnDanhSachTheoDoiThuongXuyen, w.btnDanhSachGhiDiemKetThuc}
+                                                                  b.PerformClick()
+                                                                  lists(b.Name) = Printed()
+                                                              Next
+                                                              Return False
+                                                          End Function), frm As New frmXepThoiKhoaBieu_DonGian()
+                frm.Show()
+                frm.luDot.EditValue = d(1)(0)
+                frm.luID_he.EditValue = d(0)(3)
+                frm.bgrvDanhSach.FocusedRowHandle = 0
+                frm.btnXemThongTinLopTinChi.PerformClick()
+                Assert.Equal({"DANH SÁCH SINH VIÊN: "}, answer.Seen)
+            End Using
+            Assert.Equal(1, rows)
+            Assert.Contains("TKB-TC 1(Thứ 3 (Tiết 1-3))", lists("btnDanhSachLopTinChi"))
+            Assert.Contains("Học phần: Môn tín chỉ TKB - Lớp: TKB-TC.1 - Học kỳ 1 năm học 2031-2032", lists("btnDanhSachDiemDanh"))
+            Assert.Contains("BẢNG GHI ĐIỂM CC, KT KHÓA 2091", lists("btnDanhSachTheoDoiThuongXuyen"))
+            Assert.Contains("BẢNG GHI ĐIỂM THI KẾT THÚC HỌC PHẦN KHÓA 2091", lists("btnDanhSachGhiDiemKetThuc"))
+            Assert.All(lists.Values, Sub(t) Assert.Equal({"SV-F", "Nguyễn Văn Thử"}, t.SkipWhile(Function(x) x <> "SV-F").Take(2)))
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+End Class
