@@ -54,6 +54,19 @@ Public Class ClassOpeningReportTests
         Return frm
     End Function
 
+    ' Answers the column-count box with its default and a save dialog with the file.
+    Private Shared Function SaveTo(file As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+                   Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   If box IsNot Nothing Then box.Text = file
+                   Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) {"Save", "OK"}.Contains(b.Text.Replace("&", "")))
+                   If ok Is Nothing OrElse (box Is Nothing AndAlso f.Text <> "Nhập") Then Return False
+                   ok.PerformClick()
+                   Return True
+               End Function
+    End Function
+
     ' The preview the last button opened, as its texts without blanks.
     Private Shared Function Printed() As List(Of String)
         Return TimetableGridTests.ReportTexts().Where(Function(t) t <> "").ToList()
@@ -133,15 +146,7 @@ Public Class ClassOpeningReportTests
         Dim d = Make()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "F-DiemDanh.xlsx")
         Try
-            Using answer As New TimetableGridTests.Modals(Function(f)
-                                                              Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
-                                                              Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                                              If box IsNot Nothing Then box.Text = file
-                                                              Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) {"Save", "OK"}.Contains(b.Text.Replace("&", "")))
-                                                              If ok Is Nothing OrElse (box Is Nothing AndAlso f.Text <> "Nhập") Then Return False
-                                                              ok.PerformClick()
-                                                              Return True
-                                                          End Function), frm = Open(d)
+            Using answer As New TimetableGridTests.Modals(SaveTo(file)), frm = Open(d)
                 For Each b In {frm.btnDanhSachDiemDanh, frm.btnDanhSachDiemDanhVALLALIN}
                     IO.File.Delete(file)
                     b.PerformClick()
@@ -192,6 +197,40 @@ Public Class ClassOpeningReportTests
             Assert.All(lists.Values, Sub(t) Assert.Equal({"SV-F", "Nguyễn Văn Thử"}, t.SkipWhile(Function(x) x <> "SV-F").Take(2)))
         Finally
             Drop(d)
+        End Try
+    End Sub
+
+    ' The registration statistics by class (menu 507) saves a sheet per ticked class with its students' credits by subject.
+    <Fact>
+    Public Sub ThongKeDangKyTheoLopHanhChinh_SavesASheetPerClassOfItsStudentsCredits()
+        Dim d = Make()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "F-DangKyTheoLop.xlsx")
+        Dim kh = CInt(Connect.ExecuteScalar("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa thử F') SELECT @@IDENTITY"))
+        Connect.Execute("UPDATE STU_Lop SET ID_khoa = " & kh & " WHERE ID_lop = " & d(0)(4))
+        Connect.Execute("UPDATE PLAN_MonTinChi_TC SET So_tin_chi = 3 WHERE ID_mon_tc = " & d(1)(2))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(SaveTo(file)), frm As New lorlaVia_ThongKeDangKy_TheoLopHanhChinh()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = "2031-2032"
+                frm.luDot.EditValue = d(1)(0)
+                Dim heNode = frm.trvLop.trvLop.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = d(0)(3))
+                heNode.Nodes(0).Nodes(0).Nodes(0).Checked = True
+                frm.btnThongKeSinhVienDangKy.PerformClick()
+            End Using
+            Using book As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim sheet = book.Workbook.Worksheets.Single()
+                Assert.Equal("TKB-L1", sheet.Name)
+                Dim cells = sheet.Cells.Select(Function(c) c.Text).Where(Function(t) t <> "").ToList()
+                Assert.Contains("KHOÁ 2091 - LỚP TKB-L1", cells)
+                Assert.Equal({"SV-F", "Nguyễn Văn", "Thử", "06/05/2010", "3", "3"}, cells.SkipWhile(Function(t) t <> "SV-F").Take(6))
+                Assert.Equal({"TKB-TC", "Môn tín chỉ TKB", "3"}, cells.SkipWhile(Function(t) t <> "TKB-TC").Take(3))
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Drop(d)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & kh)
         End Try
     End Sub
 End Class
