@@ -49,10 +49,16 @@ Public Class ClassOpeningReportTests
         frm.cmbHocKy.SelectedValue = 1
         frm.luDot.EditValue = d(1)(0)
         frm.btnReload.PerformClick()
-        Dim v = frm.bgrvDanhSach
-        v.SetRowCellValue(Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = d(1)(3)), "Chon", True)
+        Tick(frm, d)
         Return frm
     End Function
+
+    ' Ticks (and focuses) the fixture's credit class in the screen's grid.
+    Private Shared Sub Tick(frm As frmMoLopVaPhanPhong, d As Integer()())
+        Dim v = frm.bgrvDanhSach
+        v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = d(1)(3))
+        v.SetRowCellValue(v.FocusedRowHandle, "Chon", True)
+    End Sub
 
     ' Answers the column-count box with its default and a save dialog with the file.
     Private Shared Function SaveTo(file As String) As Func(Of Form, Boolean)
@@ -171,24 +177,13 @@ Public Class ClassOpeningReportTests
         Dim d = Make()
         Dim lists As New Dictionary(Of String, List(Of String)), rows = -1
         Try
-            Assert.True(Program.SignIn("admin"))
-            Using answer As New TimetableGridTests.Modals(Function(f)
-                                                              Dim w = TryCast(f, frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien)
-                                                              If w Is Nothing Then Return False
-                                                              rows = w.grvDanhSach.DataRowCount
-                                                              For Each b In {w.btnDanhSachLopTinChi, w.btnDanhSachDiemDanh, w.btnDanhSachTheoDoiThuongXuyen, w.btnDanhSachGhiDiemKetThuc}
-                                                                  b.PerformClick()
-                                                                  lists(b.Name) = Printed()
-                                                              Next
-                                                              Return False
-                                                          End Function), frm As New frmXepThoiKhoaBieu_DonGian()
-                frm.Show()
-                frm.luDot.EditValue = d(1)(0)
-                frm.luID_he.EditValue = d(0)(3)
-                frm.bgrvDanhSach.FocusedRowHandle = 0
-                frm.btnXemThongTinLopTinChi.PerformClick()
-                Assert.Equal({"DANH SÁCH SINH VIÊN: "}, answer.Seen)
-            End Using
+            Assert.Equal({"DANH SÁCH SINH VIÊN: "}, ClassWindow(d, Sub(w)
+                                                                    rows = w.grvDanhSach.DataRowCount
+                                                                    For Each b In {w.btnDanhSachLopTinChi, w.btnDanhSachDiemDanh, w.btnDanhSachTheoDoiThuongXuyen, w.btnDanhSachGhiDiemKetThuc}
+                                                                        b.PerformClick()
+                                                                        lists(b.Name) = Printed()
+                                                                    Next
+                                                                End Sub))
             Assert.Equal(1, rows)
             Assert.Contains("TKB-TC 1(Thứ 3 (Tiết 1-3))", lists("btnDanhSachLopTinChi"))
             Assert.Contains("Học phần: Môn tín chỉ TKB - Lớp: TKB-TC.1 - Học kỳ 1 năm học 2031-2032", lists("btnDanhSachDiemDanh"))
@@ -199,6 +194,44 @@ Public Class ClassOpeningReportTests
             Drop(d)
         End Try
     End Sub
+
+    ' The class window withdraws approval, approves and cancels (with the reason typed) the ticked students' registrations.
+    <Fact>
+    Public Sub XepThoiKhoaBieuDonGian_ClassWindowApprovesAndCancelsTheTickedStudents()
+        Dim d = Make()
+        Dim states As New List(Of String)
+        Try
+            ClassWindow(d, Sub(w)
+                               For Each b In {w.mnHuyDuyet, w.mnDuyet, w.mnHuyDangKy}
+                                   w.grvDanhSach.SetRowCellValue(0, "Chon", True)
+                                   b.PerformClick()
+                                   states.Add(String.Join(":", Connect.SelectTable("SELECT Duyet, Huy_dang_ky, Ly_do FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & Sv & "'").Rows(0).ItemArray))
+                               Next
+                           End Sub)
+            Assert.Equal({"False:False:", "True:False:", "True:True:Mã cb:admin hủy do ...."}, states)
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+
+    ' Opens the simple timetable on the fixture's period and level, opens its class window on the class (Xem thông tin lớp tín chỉ),
+    ' runs act in it (a typed-text box is confirmed as it is); returns the dialogs seen.
+    Private Shared Function ClassWindow(d As Integer()(), act As Action(Of frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien)) As List(Of String)
+        Assert.True(Program.SignIn("admin"))
+        Using answer As New TimetableGridTests.Modals(Function(f)
+                                                          Dim w = TryCast(f, frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien)
+                                                          If w Is Nothing Then Return SaveTo("")(f)
+                                                          act(w)
+                                                          Return False
+                                                      End Function), frm As New frmXepThoiKhoaBieu_DonGian()
+            frm.Show()
+            frm.luDot.EditValue = d(1)(0)
+            frm.luID_he.EditValue = d(0)(3)
+            frm.bgrvDanhSach.FocusedRowHandle = 0
+            frm.btnXemThongTinLopTinChi.PerformClick()
+            Return answer.Seen
+        End Using
+    End Function
 
     ' The registration statistics by class (menu 507) saves a sheet per ticked class with its students' credits by subject.
     <Fact>
@@ -231,6 +264,32 @@ Public Class ClassOpeningReportTests
             IO.File.Delete(file)
             Drop(d)
             Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & kh)
+        End Try
+    End Sub
+
+    ' The bar items acting on the ticked (or focused) class set its flags once confirmed.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_BarItemsSetTheTickedClassesFlags()
+        Dim d = Make()
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                                              If yes IsNot Nothing Then yes.PerformClick()
+                                                              Return yes IsNot Nothing
+                                                          End Function), frm = Open(d)
+                For Each s In {(frm.btnHienThiCacLopLenCong, "isHien_thi_tren_cong", "True"), (frm.btnAnLopTrenCong, "isHien_thi_tren_cong", "False"),
+                               (frm.btnChoPhepHienThiTrenCong, "isHien_thi_tren_cong", "True"), (frm.btnHienThiCacLopLenCongSV, "isHien_thi_tren_cong_sv", "True"),
+                               (frm.btnAnLopTrenCongSV, "isHien_thi_tren_cong_sv", "False"), (frm.btnChuyenTinhChatLopSangTH, "isThuc_hanh", "True"),
+                               (frm.btnChuyenTinhChatLopSangLT, "isThuc_hanh", "False"), (frm.btnKhoaLopTinChi, "Lock_lop_tc", "True"),
+                               (frm.btnMoKhoaLopTinChi, "Lock_lop_tc", "False"), (frm.btnChuyenTinhChatLopHocLai, "(SELECT Hoc_lai FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = a.ID_lop_tc)", "1"),
+                               (frm.btnXoaTinhChatLopHocLai, "(SELECT Hoc_lai FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = a.ID_lop_tc)", "0")}
+                    Tick(frm, d)
+                    s.Item1.PerformClick()
+                    Assert.Equal(s.Item3, Convert.ToString(Connect.ExecuteScalar("SELECT " & s.Item2 & " FROM PLAN_LopTinChi_TC a WHERE ID_lop_tc = " & d(1)(3))))
+                Next
+            End Using
+        Finally
+            Drop(d)
         End Try
     End Sub
 End Class

@@ -133,7 +133,7 @@ Namespace ESS.Bussines
 
         ' Students registered in this object's class.
         Public Function Danh_sach_sinh_vien() As DataTable
-            Return Q("SELECT d.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, l.Ten_lop, d.Duyet, d.Hoc_lai, d.Cai_thien, d.Ngay_dang_ky, ISNULL(ds.Trang_thai, 0) AS ID_tt FROM STU_DanhSachLopTinChi d JOIN STU_HoSoSinhVien hs ON hs.ID_sv = d.ID_sv " &
+            Return Q("SELECT CAST(0 AS BIT) AS Chon, d.ID_lop_tc, d.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, l.Ten_lop, d.Duyet, d.Hoc_lai, d.Cai_thien, d.Ngay_dang_ky, ISNULL(ds.Trang_thai, 0) AS ID_tt FROM STU_DanhSachLopTinChi d JOIN STU_HoSoSinhVien hs ON hs.ID_sv = d.ID_sv " &
                      "LEFT JOIN STU_DanhSach ds ON ds.ID_sv = d.ID_sv LEFT JOIN STU_Lop l ON l.ID_lop = ds.ID_lop WHERE d.ID_lop_tc = @l AND ISNULL(d.Huy_dang_ky,0) = 0 ORDER BY hs.Ma_sv", P("@l", mID_lop_tc))
         End Function
 
