@@ -60,7 +60,7 @@ Partial Public Class frmMoLopVaPhanPhong
     Private Sub btnCapNhatSiSoMax_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCapNhatSiSoMax.ItemClick
         Try
             Dim dtChon As DataTable = GetChonGirdView(bgrvDanhSach)
-            Dim myView As DataView = grvDanhSach.DataSource
+            Dim myView As DataView = bgrvDanhSach.DataSource
             If dtChon.Rows.Count = 0 Then
                 Thongbao("Chưa chọn lớp nào", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub

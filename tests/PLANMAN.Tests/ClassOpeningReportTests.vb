@@ -267,26 +267,32 @@ Public Class ClassOpeningReportTests
         End Try
     End Sub
 
-    ' The bar items acting on the ticked (or focused) class set its flags once confirmed.
+    ' The bar items acting on the ticked (or focused) class set its flags, size or cancellation once confirmed.
     <Fact>
     Public Sub MoLopVaPhanPhong_BarItemsSetTheTickedClassesFlags()
         Dim d = Make()
+        Dim errors As New List(Of String)
         Try
             Using answer As New TimetableGridTests.Modals(Function(f)
                                                               Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                                                              If yes IsNot Nothing Then yes.PerformClick()
-                                                              Return yes IsNot Nothing
+                                                              Dim said = String.Join(" ", f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).Select(Function(c) c.Text))
+                                                              If yes Is Nothing AndAlso f.Text = "Thông báo" AndAlso Not said.Contains("Thành công") Then errors.Add(said)
+                                                              If yes Is Nothing Then Return SaveTo("")(f)
+                                                              yes.PerformClick()
+                                                              Return True
                                                           End Function), frm = Open(d)
                 For Each s In {(frm.btnHienThiCacLopLenCong, "isHien_thi_tren_cong", "True"), (frm.btnAnLopTrenCong, "isHien_thi_tren_cong", "False"),
                                (frm.btnChoPhepHienThiTrenCong, "isHien_thi_tren_cong", "True"), (frm.btnHienThiCacLopLenCongSV, "isHien_thi_tren_cong_sv", "True"),
                                (frm.btnAnLopTrenCongSV, "isHien_thi_tren_cong_sv", "False"), (frm.btnChuyenTinhChatLopSangTH, "isThuc_hanh", "True"),
                                (frm.btnChuyenTinhChatLopSangLT, "isThuc_hanh", "False"), (frm.btnKhoaLopTinChi, "Lock_lop_tc", "True"),
                                (frm.btnMoKhoaLopTinChi, "Lock_lop_tc", "False"), (frm.btnChuyenTinhChatLopHocLai, "(SELECT Hoc_lai FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = a.ID_lop_tc)", "1"),
-                               (frm.btnXoaTinhChatLopHocLai, "(SELECT Hoc_lai FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = a.ID_lop_tc)", "0")}
+                               (frm.btnXoaTinhChatLopHocLai, "(SELECT Hoc_lai FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = a.ID_lop_tc)", "0"),
+                               (frm.btnCapNhatSiSoMax, "So_sv_max", "50"), (frm.btnHuyLopTinChi, "CONCAT(Huy_lop, ':', Ly_do)", "1:Mã cb admin hủy lớp vì ...")}
                     Tick(frm, d)
                     s.Item1.PerformClick()
                     Assert.Equal(s.Item3, Convert.ToString(Connect.ExecuteScalar("SELECT " & s.Item2 & " FROM PLAN_LopTinChi_TC a WHERE ID_lop_tc = " & d(1)(3))))
                 Next
+                Assert.Empty(errors)
             End Using
         Finally
             Drop(d)
