@@ -244,7 +244,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
             mLock = Not mLock
             Dim strSQL As String
             strSQL = "Update plan_hockydangky_tc " _
-                    & "SET lock_ds_lop ='" & mLock.ToString & "'"
+                    & "SET lock_ds_lop ='" & mLock.ToString & "' WHERE Ky_dang_ky = " & mKy_dang_ky
             ESSConnect.Connect.Execute(strSQL)
             btnReload_Click(Nothing, Nothing)
         Catch ex As Exception

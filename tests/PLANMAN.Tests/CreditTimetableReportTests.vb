@@ -70,13 +70,7 @@ Public Class CreditTimetableReportTests
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
             Assert.True(Program.SignIn("admin"))
             Dim typed As New Queue(Of String)(inputs.Split(";"c))
-            Using frm As New frmXepThoiKhoaBieuTinChiVALLALIN(), answer As New TimetableGridTests.Modals(Function(f) Respond(f, typed, files.Last()))
-                frm.Show()
-                frm.cmbNamHoc.SelectedValue = 2029
-                frm.cmbHocKy.SelectedValue = 1
-                frm.luDot.EditValue = tc(0)
-                frm.cmbTuanThu.SelectedValue = ids(1)
-                frm.btnReload.PerformClick()
+            Using frm = Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f) Respond(f, typed, files.Last()))
                 frm.cmbHe.SelectedValue = ids(3)
                 frm.cmbKhoa.SelectedValue = d(0)
                 frm.cmbChuyenNganh.SelectedValue = d(2)
@@ -98,6 +92,18 @@ Public Class CreditTimetableReportTests
             Threading.Thread.CurrentThread.CurrentCulture = culture
             DropData(ids, tc, gv, d)
         End Try
+    End Function
+
+    ' The screen opened on the test's period and week 1, its data loaded.
+    Friend Shared Function Open(ids As Integer(), tc As Integer()) As frmXepThoiKhoaBieuTinChiVALLALIN
+        Dim frm As New frmXepThoiKhoaBieuTinChiVALLALIN()
+        frm.Show()
+        frm.cmbNamHoc.SelectedValue = ids(5)
+        frm.cmbHocKy.SelectedValue = 1
+        frm.luDot.EditValue = tc(0)
+        frm.cmbTuanThu.SelectedValue = ids(1)
+        frm.btnReload.PerformClick()
+        Return frm
     End Function
 
     Private Shared Function Respond(f As Form, typed As Queue(Of String), file As String) As Boolean
@@ -160,5 +166,61 @@ Public Class CreditTimetableReportTests
         Dim texts = Print(item, inputs)
         Assert.Contains(title, texts)
         Assert.Contains(row, texts)
+    End Sub
+
+    Private Shared Function Locked(ky As Integer) As Boolean
+        Return CBool(Connect.ExecuteScalar("SELECT ISNULL(lock_ds_lop, 0) FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky))
+    End Function
+
+    <Fact>
+    Public Sub Khoa_LocksAndUnlocksTheChosenPeriodOnly()
+        Dim ids = TimetableGridTests.MakePlan(2029)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim other = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, lock_ds_lop) VALUES (2, N'2029-2030', 1, 0) SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = CreditTimetableReportTests.Open(ids, tc), answer As New Dialogs()
+                Assert.Equal("Khóa lịch", frm.mnKhoa.Text)
+                frm.mnKhoa.PerformClick()
+                Assert.True(Locked(tc(0)))
+                Assert.False(Locked(other))
+                Assert.Equal("Mở khóa", frm.mnKhoa.Text)
+                frm.mnKhoa.PerformClick()
+                Assert.False(Locked(tc(0)))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & other)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DangKyTuDong_RegistersTheStudentsOfItsClassesInTheTypedPeriodsLectureClasses()
+        Dim ids = TimetableGridTests.MakePlan(2029)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim sv = Guid.NewGuid().ToString()
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & ids(4) & ", 0), (N'" & sv & "x', " & ids(4) & ", 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = CreditTimetableReportTests.Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f)
+                                                                                                             Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                                                                             If box Is Nothing Then Return False
+                                                                                                             box.Text = CStr(tc(0))
+                                                                                                             f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                                                                                             Return True
+                                                                                                         End Function)
+                frm.btnDangKyTuDong.PerformClick()
+                Assert.Contains(answer.Seen, Function(x) x.EndsWith("Thành công"))
+            End Using
+            Dim rows = Connect.SelectTable("SELECT ID_sv, Duyet FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & tc(3))
+            Assert.Equal(sv, CStr(rows.Rows.Cast(Of DataRow)().Single()("ID_sv")))
+            Assert.True(CBool(rows.Rows(0)("Duyet")))
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & tc(3))
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & ids(4))
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
     End Sub
 End Class
