@@ -1629,7 +1629,10 @@ CREATE TABLE dbo.[PLAN_Sukiens] (
     [Top_thu] INT,
     [Da_xep_lich] BIT DEFAULT 0,
     [Loai_tiet] INT DEFAULT 0,
-    [Locked] BIT DEFAULT 0
+    [Locked] BIT DEFAULT 0,
+    [ID_lop] INT,
+    [ID_mon] INT,
+    [Tu_tiet] INT DEFAULT 0
 )
 GO
 

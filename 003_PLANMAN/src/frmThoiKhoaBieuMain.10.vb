@@ -113,7 +113,7 @@ Partial Public Class frmThoiKhoaBieuMain
                 ' The term number from Ky2to10 selects which Ky_thu rows of the class's training
                 ' program are listed.
                 Dim Ky As Integer = mdlCommon.Ky2to10(Hoc_ky, Nam_hoc, nien_khoa)
-                str = "SELECT Ky_hieu,Ten_mon,Ly_thuyet,So_hoc_trinh FROM PLAN_ChuongTrinhDaoTaoChiTiet a INNER JOIN STU_Lop b ON a.ID_dt=b.ID_dt" & _
+                str = "SELECT Ky_hieu,Ten_mon,a.Ly_thuyet,a.So_hoc_trinh FROM PLAN_ChuongTrinhDaoTaoChiTiet a INNER JOIN STU_Lop b ON a.ID_dt=b.ID_dt" & _
                        " INNER JOIN dmMonHoc c ON a.ID_mon=c.ID_mon WHERE upper(Ten_lop)=N'" & lop.ToUpper().Replace("'", "''") & "' AND Ky_thu=" & Ky
                 Dim data As DataTable = objList.LoadDanhMuc(str)
                 ' VB "/" gives a Double, and assigning it to an Integer rounds half to even. So 5

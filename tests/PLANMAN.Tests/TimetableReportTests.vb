@@ -14,15 +14,18 @@ Public Class TimetableReportTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
-    <Fact>
-    Public Sub ThoiKhoaBieuMain_PrintsTheWeekInTheTwoSessionLayout_ByClassLecturerAndRoom()
+    ' Week 2 of plan 2091-2092 (term 1) holds a Tuesday session of the class TKB-L1 (whose term-1 program lists the subject) in
+    ' periods 1-2, with a lecturer and a room; the screen frmThoiKhoaBieuMain is opened on that week for act.
+    Private Shared Sub OnWeekWithSession(act As Action(Of frmThoiKhoaBieuMain))
         Dim ids = TimetableGridTests.MakePlan()
         Const gv As String = "00000000-0000-0000-0000-00000000c201"
         Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-R1', N'Môn in TKB')")
         Dim km = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
         Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-IN1')")
+        Dim ct = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, So_hoc_trinh) VALUES (-9091, " & mon & ", 1, 30, 2)")
+        Connect.Execute("UPDATE STU_Lop SET Nien_khoa = N'2091-2095', ID_dt = -9091 WHERE ID_lop = " & ids(4))
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'GV-IN', N'Giảng viên in', 1)")
-        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, ID_phong, Top_thu, Da_xep_lich) VALUES (" & km & ", " & ids(2) & ", 1, 0, 2, N'" & gv & "', " & ph & ", 1, 1)")
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, ID_phong, Top_thu, Da_xep_lich) VALUES (" & km & ", " & ids(4) & ", " & mon & ", " & ids(2) & ", 1, 0, 2, N'" & gv & "', " & ph & ", 1, 1)")
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New frmThoiKhoaBieuMain()
@@ -36,6 +39,23 @@ Public Class TimetableReportTests
                     frm.cmdOpen.PerformClick()
                     frm.cmbTuan.SelectedValue = ids(2)
                 End Using
+                act(frm)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2))
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & km)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt_mon = " & ct)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ph)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_PrintsTheWeekInTheTwoSessionLayout_ByClassLecturerAndRoom()
+        OnWeekWithSession(
+            Sub(frm)
                 ' the class tab is shown first, then the lecturer and room tabs; each is printed (Tuesday's first period is N5 / N11)
                 For Each pr In {Tuple.Create(0, "TKB-L1", "THỜI KHÓA BIỂU TUẦN THỨ 2"), Tuple.Create(1, "Giảng viên in", "THỜI KHÓA BIỂU THEO GIÁO VIÊN TUẦN THỨ 2"),
                                  Tuple.Create(2, "P-IN1", "THỜI KHÓA BIỂU THEO PHÒNG TUẦN THỨ 2")}
@@ -50,16 +70,25 @@ Public Class TimetableReportTests
                     Dim row = texts.SkipWhile(Function(t) t <> pr.Item2).ToList()
                     Assert.Equal({"TKB-R1 P-IN1", "TKB-L1 TKB-R1 P-IN1", "TKB-L1 TKB-R1"}(pr.Item1), row(5))
                 Next
-            End Using
-        Finally
-            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2))
-            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & km)
-            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
-            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ph)
-            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
-            TimetableGridTests.DropPlan(ids)
-        End Try
+            End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_PrintsTheSelectedClassesWholeTermByWeek()
+        OnWeekWithSession(
+            Sub(frm)
+                Dim fg = frm.fgLop
+                fg.Select(Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop")) = "TKB-L1"), 1)
+                frm.Print_TKB_CaKy.PerformClick()
+                Dim texts = TimetableGridTests.ReportTexts()
+                ' one row a week of the term, the session in its day; the class's subjects of the term below
+                Assert.Contains("Tên lớp: TKB-L1", texts)
+                Assert.Equal({"1", "2"}, {texts(texts.IndexOf("3/9 - 9/9") - 1), texts(texts.IndexOf("10/9 - 16/9") - 1)})
+                Assert.Equal(1, texts.Where(Function(t) t = "Môn in TKB" & vbCrLf & "GV:Giảng viên in" & vbCrLf & "Phòng:P-IN1").Count())
+                Assert.Equal({"TKB-R1", "Môn in TKB", "30(2 TC)"}, texts.SkipWhile(Function(t) t <> "TKB-R1").Take(3))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ThoiKhoaBieuTheoDot_PrintsTheFacultysOrTheSchoolsClassesWithoutTheirKeyColumns()
         Dim ids = TimetableGridTests.MakePlan(2030)

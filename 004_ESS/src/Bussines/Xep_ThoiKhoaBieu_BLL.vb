@@ -52,7 +52,7 @@ Namespace ESS.Bussines
 
         Public Sub New(ID_kh_tuan As Integer, Hoc_ky As Integer, Nam_hoc As String)
             _Tuan_no = ID_kh_tuan : mHoc_ky = Hoc_ky : mNam_hoc = If(Nam_hoc, "")
-            Dim dt As DataTable = Q("SELECT sk.*, km.ID_lop, km.ID_mon, km.ID_lop_ghep, m.Ten_mon, m.Ky_hieu, l.Ten_lop, gv.Ho_ten, p.So_phong FROM PLAN_Sukiens sk " &
+            Dim dt As DataTable = Q("SELECT km.ID_lop, km.ID_mon, sk.*, km.ID_lop_ghep, m.Ten_mon, m.Ky_hieu, l.Ten_lop, gv.Ho_ten, p.So_phong FROM PLAN_Sukiens sk " &
                 "JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon JOIN dmMonHoc m ON m.ID_mon = km.ID_mon JOIN STU_Lop l ON l.ID_lop = km.ID_lop " &
                 "LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = sk.ID_cb LEFT JOIN dmPhongHoc p ON p.ID_phong = sk.ID_phong WHERE sk.ID_kh_tuan = @t ORDER BY l.Ten_lop, m.Ten_mon, sk.Top_thu",
                 P("@t", ID_kh_tuan))
@@ -374,8 +374,8 @@ Namespace ESS.Bussines
 
         ' Adds one session (its plan row is found by week, class and subject) and gives back its ID.
         Public Function InsertDB_TKB(s As Su_kien) As Integer
-            Return N(mdlDb.S("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, ID_cb, ID_phong, Top_thu, Da_xep_lich) " &
-                "SELECT TOP 1 km.ID_kh_mon, @t, @Thu, @Tiet, @So_tiet, @Ca_hoc, @ID_cb, @ID_phong, @Top_thu, @Da FROM PLAN_KeHoachMon km " &
+            Return N(mdlDb.S("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, ID_cb, ID_phong, Top_thu, Da_xep_lich) " &
+                "SELECT TOP 1 km.ID_kh_mon, km.ID_lop, km.ID_mon, @t, @Thu, @Tiet, @So_tiet, @Ca_hoc, @ID_cb, @ID_phong, @Top_thu, @Da FROM PLAN_KeHoachMon km " &
                 "WHERE km.ID_lop = @lop AND km.ID_mon = @mon AND (@hk = 0 OR km.Hoc_ky = @hk) AND (@nh = '' OR km.Nam_hoc = @nh); SELECT SCOPE_IDENTITY()",
                 P("@t", If(s.ID_kh_tuan > 0, s.ID_kh_tuan, Tuan_no)), P("@Thu", s.Thu), P("@Tiet", s.Tiet), P("@So_tiet", s.So_tiet), P("@Ca_hoc", s.Ca_hoc),
                 P("@ID_cb", If(s.ID_cb = "", DBNull.Value, CType(s.ID_cb, Object))), P("@ID_phong", If(s.ID_phong > 0, CType(s.ID_phong, Object), DBNull.Value)),

@@ -53,7 +53,7 @@ Namespace ESS.Bussines
         End Function
 
         Private Shared Function TuanCu(ID_kh_tuan As Integer, ID_mon As Integer, ID_lop As Integer, Loai_tiet As Integer) As DataTable
-            Return Q("SELECT sk.*, km.ID_lop, km.ID_mon, km.ID_lop_ghep FROM PLAN_Sukiens sk JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon WHERE sk.ID_kh_tuan = @t AND km.ID_mon = @m AND km.ID_lop = @l " &
+            Return Q("SELECT km.ID_lop, km.ID_mon, sk.*, km.ID_lop_ghep FROM PLAN_Sukiens sk JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon WHERE sk.ID_kh_tuan = @t AND km.ID_mon = @m AND km.ID_lop = @l " &
                      "AND ISNULL(sk.Loai_tiet,0) = @lt ORDER BY sk.Thu, sk.Tiet", P("@t", ID_kh_tuan), P("@m", ID_mon), P("@l", ID_lop), P("@lt", Loai_tiet))
         End Function
 

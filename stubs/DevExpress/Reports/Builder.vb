@@ -123,6 +123,10 @@ Namespace DevExpress.XtraReports.UI
             For g = headers.Count - 1 To 0 Step -1
                 PlaceGroupFooter(footers, headers(g).Level, run, sink)
             Next
+            ' a group footer with no group header of its level prints once, after the last row
+            For Each f In footers.Where(Function(x) Not headers.Any(Function(h) h.Level = x.Level))
+                PlaceGroupFooter(footers, f.Level, run, sink)
+            Next
             PlaceBand(rep.Bands.OfType(Of ReportFooterBand)().FirstOrDefault(), run, sink)
         End Sub
 
