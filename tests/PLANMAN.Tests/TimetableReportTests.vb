@@ -90,6 +90,36 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
+    Public Sub ThoiKhoaBieuMain_PrintsTheTermsExams_AllByDepartmentAndOfOneDepartment()
+        OnWeekWithSession(
+            Sub(frm)
+                Dim bm = Ins("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn thi')")
+                Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE Ky_hieu = N'TKB-R1'")
+                Connect.Execute("INSERT INTO PLAN_KeHoachMonChiTiet_Thi (ID_kh_mon, ID_lop, Ngay_thi, Lan_thi) SELECT ID_kh_mon, ID_lop, '2091-12-20', 1 FROM PLAN_KeHoachMon WHERE Nam_hoc = N'2091-2092' AND ID_lop IN (SELECT ID_lop FROM STU_Lop WHERE Ten_lop = N'TKB-L1')")
+                Try
+                    Using shown As New TimetableGridTests.Modals(Function(f)
+                                                                     Dim o = TryCast(f, frmInLichThi_BoMon)
+                                                                     If o Is Nothing Then Return False
+                                                                     o.cmbKe_hoach_khac.SelectedValue = bm : o.cmdOpen.PerformClick() : o.Close()
+                                                                     Return True
+                                                                 End Function)
+                        ' the term's exams by class, by department, and those of the department picked in the dialog
+                        For Each b In {frm.cmdPrint_LichThi, frm.cmdPrint_LichThi_BM, frm.cmdPrint_TungBoMon}
+                            shown.Texts.Clear()
+                            b.PerformClick()
+                            Assert.Equal({"Ten_lop", "Ky_hieu", "Ten_mon", "Bo_mon", "Ngay_thi", "Cap_tiet_thi", "Thoi_gian_thi", "So_tiet_thi", "Lan_thi", "Mo_ta",
+                                          "TKB-L1", "TKB-R1", "Môn in TKB", "Bộ môn thi", "12/20/2091"}, shown.Texts.Skip(2).Take(15))
+                        Next
+                        Assert.Contains("BỘ MÔN THI", shown.Texts)
+                    End Using
+                Finally
+                    Connect.Execute("DELETE FROM PLAN_KeHoachMonChiTiet_Thi WHERE Ngay_thi = '2091-12-20'")
+                    Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & bm)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ThoiKhoaBieuTheoDot_PrintsTheFacultysOrTheSchoolsClassesWithoutTheirKeyColumns()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)

@@ -198,7 +198,7 @@ Namespace ESS.Bussines
               P("@m", sk.ID_kh_tuan), P("@l", ID_lop), P("@thu", CInt(sk.Thu)), P("@tiet", sk.Tiet), P("@st", sk.So_tiet), P("@mt", sk.Mo_ta), P("@ht", sk.Hinh_thuc))
         End Sub
 
-        Private Const ThiSql As String = "SELECT t.ID_kh_mon, t.ID_lop, l.Ten_lop, m.ID_mon, m.Ky_hieu, m.Ten_mon, m.ID_bm, bm.Bo_mon, t.Ngay_thi, t.Cap_tiet_thi, t.Thoi_gian_thi, t.So_tiet_thi, t.Lan_thi, t.Mo_ta " &
+        Private Const ThiSql As String = "SELECT l.Ten_lop, m.Ky_hieu, m.Ten_mon, bm.Bo_mon, t.Ngay_thi, t.Cap_tiet_thi, t.Thoi_gian_thi, t.So_tiet_thi, t.Lan_thi, t.Mo_ta " &
             "FROM PLAN_KeHoachMonChiTiet_Thi t JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = t.ID_kh_mon JOIN STU_Lop l ON l.ID_lop = t.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon " &
             "LEFT JOIN dmBoMon bm ON bm.ID_bm = m.ID_bm WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh "
 
