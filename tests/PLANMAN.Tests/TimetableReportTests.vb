@@ -2,7 +2,8 @@ Imports Xunit
 Imports ESSConnect
 Imports PLANMAN
 
-' The timetable screens' print buttons (issue 22): each shows its report in the preview with the rows the test made.
+' The timetable screens' print buttons (issue 22): each shows its report in the preview with the rows the test made; and the
+' week jobs of the screen they print from.
 <Collection("Program")>
 Public Class TimetableReportTests
     Private Shared Function Ins(sql As String) As Integer
@@ -15,8 +16,8 @@ Public Class TimetableReportTests
     End Sub
 
     ' Week 2 of plan 2091-2092 (term 1) holds a Tuesday session of the class TKB-L1 (whose term-1 program lists the subject) in
-    ' periods 1-2, with a lecturer and a room; the screen frmThoiKhoaBieuMain is opened on that week for act.
-    Private Shared Sub OnWeekWithSession(act As Action(Of frmThoiKhoaBieuMain))
+    ' periods 1-2 (or not placed yet), with a lecturer and a room; the screen frmThoiKhoaBieuMain is opened on that week for act.
+    Private Shared Sub OnWeekWithSession(act As Action(Of frmThoiKhoaBieuMain), Optional placed As Boolean = True)
         Dim ids = TimetableGridTests.MakePlan()
         Const gv As String = "00000000-0000-0000-0000-00000000c201"
         Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-R1', N'Môn in TKB')")
@@ -25,7 +26,7 @@ Public Class TimetableReportTests
         Dim ct = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, So_hoc_trinh) VALUES (-9091, " & mon & ", 1, 30, 2)")
         Connect.Execute("UPDATE STU_Lop SET Nien_khoa = N'2091-2095', ID_dt = -9091 WHERE ID_lop = " & ids(4))
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'GV-IN', N'Giảng viên in', 1)")
-        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, ID_phong, Top_thu, Da_xep_lich) VALUES (" & km & ", " & ids(4) & ", " & mon & ", " & ids(2) & ", 1, 0, 2, N'" & gv & "', " & ph & ", 1, 1)")
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, ID_phong, Top_thu, Da_xep_lich) VALUES (" & km & ", " & ids(4) & ", " & mon & ", " & ids(2) & ", " & If(placed, "1, 0", "-1, -1") & ", 2, N'" & gv & "', " & ph & ", 1, " & If(placed, 1, 0) & ")")
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New frmThoiKhoaBieuMain()
@@ -117,6 +118,24 @@ Public Class TimetableReportTests
                     Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & bm)
                 End Try
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_SchedulesTheWeekAutomatically_SavesIt_AndDeletesIt()
+        OnWeekWithSession(
+            Sub(frm)
+                Dim fg = frm.fgLop, week = " FROM PLAN_Sukiens WHERE ID_kh_tuan = " & CInt(frm.cmbTuan.SelectedValue)
+                Using answer As New Dialogs("Yes")
+                    frm.cmdXep_TuDong.PerformClick()
+                    Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop")) = "TKB-L1")
+                    Assert.Equal(CObj("TKB-R1" & vbCrLf & "P-IN1"), fg(r, "0.1"))
+                    frm.cmdSave.PerformClick()
+                    Assert.Equal("0:0:True", String.Join(":", Connect.SelectTable("SELECT Thu, Tiet, Da_xep_lich" & week).Rows(0).ItemArray))
+                    frm.cmdDelete.PerformClick()
+                    Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*)" & week)))
+                    Assert.Contains(answer.Seen, Function(x) x.Contains("Đã xoá thành công"))
+                End Using
+            End Sub, placed:=False)
     End Sub
 
     <Fact>
