@@ -26,7 +26,7 @@ Public Class TimetableReportTests
         Dim ct = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, So_hoc_trinh) VALUES (-9091, " & mon & ", 1, 30, 2)")
         Connect.Execute("UPDATE STU_Lop SET Nien_khoa = N'2091-2095', ID_dt = -9091 WHERE ID_lop = " & ids(4))
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'GV-IN', N'Giảng viên in', 1)")
-        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, ID_phong, Top_thu, Da_xep_lich) VALUES (" & km & ", " & ids(4) & ", " & mon & ", " & ids(2) & ", " & If(placed, "1, 0", "-1, -1") & ", 2, N'" & gv & "', " & ph & ", 1, " & If(placed, 1, 0) & ")")
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, ID_phong, Top_thu, Ca_hoc, Da_xep_lich) VALUES (" & km & ", " & ids(4) & ", " & mon & ", " & ids(2) & ", " & If(placed, "1, 0", "-1, -1") & ", 2, N'" & gv & "', " & ph & ", 1, 0, " & If(placed, 1, 0) & ")")
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New frmThoiKhoaBieuMain()
@@ -136,6 +136,21 @@ Public Class TimetableReportTests
                     Assert.Contains(answer.Seen, Function(x) x.Contains("Đã xoá thành công"))
                 End Using
             End Sub, placed:=False)
+    End Sub
+
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_SavesTheSessionsStartPeriodAndLock()
+        OnWeekWithSession(
+            Sub(frm)
+                frm.TabControl1.SelectedIndex = 4
+                ClickOn(frm.TabControl1)
+                Dim v = frm.grvCTDTChiTiet
+                Assert.Equal({"TKB-L1", "(TKB-R1)-Môn in TKB", "Sáng", "3", "1", "2", "1"}, {"Ten_lop", "Ten_mon", "Ca_hoc", "Thu", "Cap_tiet", "So_tiet", "Tu_tiet"}.Select(Function(c) CStr(v.GetRowCellValue(0, c))))
+                v.SetRowCellValue(0, "Tu_tiet", 2)
+                v.SetRowCellValue(0, "Locked", True)
+                frm.cmdLuu.PerformClick()
+                Assert.Equal("2:True", String.Join(":", Connect.SelectTable("SELECT Tu_tiet, Locked FROM PLAN_Sukiens WHERE ID_kh_tuan = " & CInt(frm.cmbTuan.SelectedValue)).Rows(0).ItemArray))
+            End Sub)
     End Sub
 
     <Fact>
