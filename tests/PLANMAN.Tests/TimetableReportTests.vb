@@ -43,7 +43,7 @@ Public Class TimetableReportTests
                 act(frm)
             End Using
         Finally
-            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2))
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan IN (" & ids(1) & ", " & ids(2) & ")")
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & km)
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt_mon = " & ct)
@@ -150,6 +150,31 @@ Public Class TimetableReportTests
                 v.SetRowCellValue(0, "Locked", True)
                 frm.cmdLuu.PerformClick()
                 Assert.Equal("2:True", String.Join(":", Connect.SelectTable("SELECT Tu_tiet, Locked FROM PLAN_Sukiens WHERE ID_kh_tuan = " & CInt(frm.cmbTuan.SelectedValue)).Rows(0).ItemArray))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_CopiesTheWeeksPlacesToTheWeeksChosen_AndDeletesTheirTimetables()
+        OnWeekWithSession(
+            Sub(frm)
+                ' week 1 holds the same session, not placed yet
+                Dim w2 = CInt(frm.cmbTuan.SelectedValue)
+                Dim w1 = CInt(Connect.ExecuteScalar("SELECT w.ID_kh_tuan FROM PLAN_KeHoachTuan w JOIN PLAN_KeHoachTuan t ON t.ID_kh = w.ID_kh WHERE t.ID_kh_tuan = " & w2 & " AND w.Tuan_thu = 1"))
+                Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, ID_phong, Top_thu, Ca_hoc, Da_xep_lich) " &
+                                "SELECT ID_kh_mon, ID_lop, ID_mon, " & w1 & ", -1, -1, So_tiet, ID_cb, ID_phong, Top_thu, Ca_hoc, 0 FROM PLAN_Sukiens WHERE ID_kh_tuan = " & w2)
+                Dim sessions = Function() String.Join(" ", Connect.SelectTable("SELECT Thu, Tiet FROM PLAN_Sukiens WHERE ID_kh_tuan IN (" & w1 & ", " & w2 & ") ORDER BY ID_kh_tuan").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "." & r(1)))
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim o = TryCast(f, frmTKB_save_as)
+                                                                  If o IsNot Nothing Then o.cmbTu_tuan.SelectedIndex = 0 : o.cmbDen_tuan.SelectedIndex = 1
+                                                                  Dim ok = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) {"Ghi", "Xóa", "Yes"}.Contains(b.Text.Replace("&", "")))
+                                                                  ok?.PerformClick()
+                                                                  Return ok IsNot Nothing
+                                                              End Function)
+                    frm.mnuSave_as.PerformClick()
+                    Assert.Equal("1.0 1.0", sessions())
+                    frm.mnuDelete_as.PerformClick()
+                    Assert.Equal("", sessions())
+                End Using
             End Sub)
     End Sub
 
