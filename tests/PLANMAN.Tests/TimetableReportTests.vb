@@ -179,6 +179,26 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
+    Public Sub ThoiKhoaBieuMain_CountsTheWeeksPeriodsByShift_OfEachClassAndLecturer()
+        OnWeekWithSession(
+            Sub(frm)
+                Dim rows As New List(Of String)
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim fg = TryCast(f.Controls.Find("fg", True).FirstOrDefault(), C1.Win.C1FlexGrid.C1FlexGrid)
+                                                                  If fg Is Nothing Then Return False
+                                                                  rows.AddRange(Enumerable.Range(1, fg.Rows.Count - 1).Select(Function(r) String.Join("|", Enumerable.Range(1, 5).Select(Function(c) fg(r, c)))))
+                                                                  f.Close()
+                                                                  Return True
+                                                              End Function)
+                    frm.mnuThongKeLop.PerformClick()
+                    frm.mnuThongKeGiaoVien.PerformClick()
+                End Using
+                Assert.Contains("TKB-L1|2|0|0|2", rows)
+                Assert.Contains("Giảng viên in|2|0|0|2", rows)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ThoiKhoaBieuTheoDot_PrintsTheFacultysOrTheSchoolsClassesWithoutTheirKeyColumns()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)

@@ -553,21 +553,23 @@ Namespace ESS.Bussines
             Return PrintLayout(Baocao_PLAN__phong())
         End Function
 
-        ' Placed periods of the week by class / by lecturer.
-        Public Function Thongke_Sotiet_lop() As DataTable
-            Dim dt As New DataTable : dt.Columns.Add("Ten_lop") : dt.Columns.Add("So_tiet", GetType(Integer))
-            For Each g In ds_sukiens.Items.Where(Function(s) s.Thu >= 0).GroupBy(Function(s) s.Ten_lop).OrderBy(Function(g2) g2.Key)
-                dt.Rows.Add(g.Key, g.Sum(Function(s) s.So_tiet))
+        ' Placed periods of the week by class / by lecturer, in the morning, afternoon and evening shift (Ca_hoc 0-2) and in all.
+        Private Shared Function ByShift(key As String, groups As IEnumerable(Of IGrouping(Of String, Su_kien))) As DataTable
+            Dim dt As New DataTable : dt.Columns.Add(key)
+            For Each c In {"Sang", "Chieu", "Toi", "Tong"} : dt.Columns.Add(c, GetType(Integer)) : Next
+            For Each g In groups.OrderBy(Function(g2) g2.Key)
+                dt.Rows.Add(g.Key, g.Where(Function(s) s.Ca_hoc = 0).Sum(Function(s) s.So_tiet), g.Where(Function(s) s.Ca_hoc = 1).Sum(Function(s) s.So_tiet),
+                            g.Where(Function(s) s.Ca_hoc = 2).Sum(Function(s) s.So_tiet), g.Sum(Function(s) s.So_tiet))
             Next
             Return dt
         End Function
 
+        Public Function Thongke_Sotiet_lop() As DataTable
+            Return ByShift("Ten_lop", ds_sukiens.Items.Where(Function(s) s.Thu >= 0).GroupBy(Function(s) s.Ten_lop))
+        End Function
+
         Public Function Thongke_Sotiet_giaovien() As DataTable
-            Dim dt As New DataTable : dt.Columns.Add("Ten_giaovien") : dt.Columns.Add("So_tiet", GetType(Integer))
-            For Each g In Enumerable.Range(0, ds_sukiens.Count).Where(Function(i) ds_sukiens.Items(i).Thu >= 0 AndAlso ds_sukiens.Items(i).ID_cb <> "").GroupBy(Function(i) ds_sukiens.Ten_giaovien(i)).OrderBy(Function(g2) g2.Key)
-                dt.Rows.Add(g.Key, g.Sum(Function(i) ds_sukiens.Items(i).So_tiet))
-            Next
-            Return dt
+            Return ByShift("Ten_giaovien", Enumerable.Range(0, ds_sukiens.Count).Where(Function(i) ds_sukiens.Items(i).Thu >= 0 AndAlso ds_sukiens.Items(i).ID_cb <> "").GroupBy(Function(i) ds_sukiens.Ten_giaovien(i), Function(i) ds_sukiens.Items(i)))
         End Function
 
         ' Class and subject plans with periods in a week (PLAN_KehoachMonChiTiet).
