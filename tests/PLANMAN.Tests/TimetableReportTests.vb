@@ -199,6 +199,27 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
+    Public Sub ThoiKhoaBieuMain_MakesTheWeeksSessionsFromItsPlannedPeriods()
+        OnWeekWithSession(
+            Sub(frm)
+                ' the week plans 7 theory periods of the subject and has no session yet: two sessions of 5 periods are made
+                Dim week = CInt(frm.cmbTuan.SelectedValue)
+                Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = " & week)
+                Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet) SELECT ID_kh_mon, " & week & ", 7, 7 FROM PLAN_KeHoachMon WHERE Nam_hoc = N'2091-2092'")
+                Try
+                    Using answer As New Dialogs()
+                        frm.cmdTaoSuKienTuan.PerformClick()
+                        Assert.Contains(answer.Seen, Function(x) x.Contains("Tạo sự kiện thành công"))
+                    End Using
+                    Assert.Equal("-1.-1.5 -1.-1.5", String.Join(" ", Connect.SelectTable("SELECT Thu, Tiet, So_tiet FROM PLAN_Sukiens WHERE ID_kh_tuan = " & week).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(".", r.ItemArray))))
+                    Assert.Equal("2/2", frm.lblNo.Text)
+                Finally
+                    Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_tuan = " & week)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ThoiKhoaBieuTheoDot_PrintsTheFacultysOrTheSchoolsClassesWithoutTheirKeyColumns()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)

@@ -7,7 +7,8 @@ Namespace ESS.Bussines
         ' (kind, owner index, day, period) -> note, written to PLAN_SuKienKhac* by SaveNotes.
         Private ReadOnly mNotes As New Dictionary(Of Tuple(Of Char, Integer, Integer, Integer), String)
 
-        Private Const PlanWeek As String = "SELECT km.ID_kh_mon, km.ID_lop, l.Ten_lop, km.ID_mon, m.Ten_mon, km.ID_lop_ghep, km.So_top, c.So_tiet_ly_thuyet, c.So_tiet_thuc_hanh, c.So_tiet " &
+        Private Const PlanWeek As String = "SELECT km.ID_kh_mon, km.ID_lop, l.Ten_lop, km.ID_mon, m.Ten_mon, ISNULL(km.ID_lop_ghep, 0) AS ID_lop_ghep, km.So_top, c.So_tiet_ly_thuyet, c.So_tiet_thuc_hanh, c.So_tiet, " &
+            "ISNULL(km.ID_phong_hoc, 0) AS ID_phong, ISNULL(km.ID_cb, '') AS ID_cb, 0 AS Ca_hoc " &
             "FROM PLAN_KehoachMonChiTiet c JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = c.ID_kh_mon JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon WHERE c.ID_kh_tuan = @t "
 
         ' Classes with planned periods in the week.
