@@ -220,6 +220,36 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
+    Public Sub ThoiKhoaBieuMain_ExportsTheClassGridToExcel()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "TKB-lop-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        OnWeekWithSession(
+            Sub(frm)
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+                                                                  Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                                                  If box Is Nothing Then Return False
+                                                                  box.Text = file
+                                                                  all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                                                                  Return True
+                                                              End Function)
+                    frm.cmdExportExcel.PerformClick()
+                End Using
+            End Sub)
+        Try
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim ws = pkg.Workbook.Worksheets(1)
+                ' the header rows (day, shift, period) and the class's row, its Tuesday morning periods 1-2 holding the session
+                Dim row = Enumerable.Range(1, ws.Dimension.End.Row).Single(Function(r) ws.Cells(r, 1).Text = "TKB-L1")
+                Dim tue = Enumerable.Range(1, ws.Dimension.End.Column).First(Function(c) ws.Cells(1, c).Text = "Thứ 3")
+                Assert.Equal({"Sáng", "1"}, {ws.Cells(2, tue).Text, ws.Cells(3, tue).Text})
+                Assert.Equal({"TKB-R1" & vbLf & "P-IN1", "TKB-R1" & vbLf & "P-IN1", ""}, Enumerable.Range(tue, 3).Select(Function(c) ws.Cells(row, c).Text))
+            End Using
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ThoiKhoaBieuTheoDot_PrintsTheFacultysOrTheSchoolsClassesWithoutTheirKeyColumns()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
