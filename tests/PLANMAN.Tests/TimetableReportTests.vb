@@ -199,20 +199,23 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
-    Public Sub ThoiKhoaBieuMain_MakesTheWeeksSessionsFromItsPlannedPeriods()
+    Public Sub ThoiKhoaBieuMain_MakesTheSessionsOfTheWeeksOrTheTermsPlannedPeriods()
         OnWeekWithSession(
             Sub(frm)
-                ' the week plans 7 theory periods of the subject and has no session yet: two sessions of 5 periods are made
+                ' the week plans 7 theory periods of the subject and has no session yet: the week's job makes sessions of 5
+                ' periods, the term's job sessions of 2 or 3
                 Dim week = CInt(frm.cmbTuan.SelectedValue)
-                Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = " & week)
                 Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet) SELECT ID_kh_mon, " & week & ", 7, 7 FROM PLAN_KeHoachMon WHERE Nam_hoc = N'2091-2092'")
                 Try
-                    Using answer As New Dialogs()
-                        frm.cmdTaoSuKienTuan.PerformClick()
-                        Assert.Contains(answer.Seen, Function(x) x.Contains("Tạo sự kiện thành công"))
-                    End Using
-                    Assert.Equal("-1.-1.5 -1.-1.5", String.Join(" ", Connect.SelectTable("SELECT Thu, Tiet, So_tiet FROM PLAN_Sukiens WHERE ID_kh_tuan = " & week).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(".", r.ItemArray))))
-                    Assert.Equal("2/2", frm.lblNo.Text)
+                    For Each job In {Tuple.Create(frm.cmdTaoSuKienTuan, "-1.-1.5 -1.-1.5"), Tuple.Create(frm.cmdTaoSuKien, "-1.-1.2 -1.-1.3 -1.-1.3")}
+                        Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = " & week)
+                        Using answer As New Dialogs()
+                            job.Item1.PerformClick()
+                            Assert.Contains(answer.Seen, Function(x) x.Contains("Tạo sự kiện thành công"))
+                        End Using
+                        Assert.Equal(job.Item2, String.Join(" ", Connect.SelectTable("SELECT Thu, Tiet, So_tiet FROM PLAN_Sukiens WHERE ID_kh_tuan = " & week & " ORDER BY ID").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(".", r.ItemArray))))
+                        Assert.Equal(job.Item2.Split(" "c).Length & "/" & job.Item2.Split(" "c).Length, frm.lblNo.Text)
+                    Next
                 Finally
                     Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_tuan = " & week)
                 End Try
