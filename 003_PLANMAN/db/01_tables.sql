@@ -1629,7 +1629,10 @@ CREATE TABLE dbo.[PLAN_Sukiens] (
     [Top_thu] INT,
     [Da_xep_lich] BIT DEFAULT 0,
     [Loai_tiet] INT DEFAULT 0,
-    [Locked] BIT DEFAULT 0
+    [Locked] BIT DEFAULT 0,
+    [ID_lop] INT,
+    [ID_mon] INT,
+    [Tu_tiet] INT DEFAULT 0
 )
 GO
 
@@ -2026,6 +2029,7 @@ CREATE TABLE dbo.[STU_DanhSachKhongThi] (
     [ID_mon] INT,
     [ID_sv] NVARCHAR(50),
     [Ky_phu] BIT DEFAULT 0,
+    [Ly_do] NVARCHAR(500),
     [Ly_do_hoc_phi] NVARCHAR(500),
     [Nam_hoc] NVARCHAR(200)
 )
@@ -2308,7 +2312,7 @@ CREATE TABLE dbo.[TCT_DotThi] (
     [ID_dot_thi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Den_ngay] DATETIME,
     [Hoc_ky] INT,
-    [ID_cb_pham_vi] NVARCHAR(50),
+    [ID_cb_pham_vi] NVARCHAR(MAX),
     [ID_cb_tao] NVARCHAR(50),
     [Lan_thi] INT,
     [Mo_ta] NVARCHAR(MAX),

@@ -36,7 +36,7 @@ Public Class SubjectTests
     End Sub
 
     <Fact>
-    Public Sub LopList_DeletesAClass_AndGraduatesTheListedOnes()
+    Public Sub LopList_DeletesAClass_AndGraduatesTheListedOnes_AndTakesThemBack()
         Dim idHe = CInt(Connect.ExecuteScalar("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ lớp thử') SELECT @@IDENTITY"))
         Dim idCn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN lớp thử') SELECT @@IDENTITY"))
         Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, ID_khoa, Ra_truong, So_sv) VALUES (N'LL-A', " & idHe & ", 77, " & idCn & ", 0, 0, 0), (N'LL-B', " & idHe & ", 77, " & idCn & ", 0, 0, 0)")
@@ -55,10 +55,16 @@ Public Class SubjectTests
                 Assert.Equal({"LL-B"}, listed())
                 frm.cmdOut.PerformClick()
                 Assert.Empty(listed())
+                Assert.True(CBool(Connect.ExecuteScalar("SELECT Ra_truong FROM STU_Lop WHERE Ten_lop = N'LL-B'")))
+                ' among the graduated classes, the listed ones are taken back into the school
+                frm.chkRa_truong.Checked = True
+                tree.SelectedNode = FindNode(tree.Nodes, "LL-B").Parent
+                Assert.Equal({"LL-B"}, listed())
+                frm.cmdIn.PerformClick()
             End Using
-            Assert.Equal(3, seen.Count)
+            Assert.Equal(4, seen.Count)
             Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM STU_Lop WHERE Ten_lop IN (N'LL-A', N'LL-B')")))
-            Assert.True(CBool(Connect.ExecuteScalar("SELECT Ra_truong FROM STU_Lop WHERE Ten_lop = N'LL-B'")))
+            Assert.False(CBool(Connect.ExecuteScalar("SELECT Ra_truong FROM STU_Lop WHERE Ten_lop = N'LL-B'")))
         Finally
             Connect.Execute("DELETE FROM STU_Lop WHERE Ten_lop IN (N'LL-A', N'LL-B')")
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
@@ -173,6 +179,113 @@ Public Class SubjectTests
             Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
+    ' A curriculum design edited through its row's edit button keeps its new credit total.
+    <Fact>
+    Public Sub ThietKe_ChuongTrinhDaoTao_EditsADesign()
+        Dim idCn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh, Ma_chuyen_nganh) VALUES (N'CN sửa thiết kế', N'TS-CN') SELECT @@IDENTITY"))
+        Dim idDt = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_chuyen_nganh, So_ky_hoc, So_hoc_trinh, isThietKe) VALUES (" & idCn & ", 8, 90, 1) SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is frmThietKe_ChuongTrinhDaoTaoItem Then Return
+                                                       CType(d, frmThietKe_ChuongTrinhDaoTaoItem).nrSo_hoc_trinh.Value = 95
+                                                       CType(d, frmThietKe_ChuongTrinhDaoTaoItem).btnCatNhat.PerformClick()
+                                                   End Sub), frm As New frmThietKe_ChuongTrinhDaoTaoDanhSach()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_dt")) = idDt)
+                view.FocusedColumn = frm.GridColumn8
+                view.ShowEditor()
+                view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+                Assert.Equal(95, CInt(view.GetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_dt")) = idDt), "So_hoc_trinh")))
+            End Using
+            Assert.Equal(95, CInt(Connect.ExecuteScalar("SELECT So_hoc_trinh FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)))
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_ChuongTrinhDaoTao WHERE ID_chuyen_nganh = " & idCn)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+        End Try
+    End Sub
+
+    ' A class added through the class dialog is listed under its specialisation; edited there, it keeps its new name.
+    <Fact>
+    Public Sub LopList_AddsAClassAndEditsIt()
+        Dim id = Function(sql As String) CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+        Dim idHe = id("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ thêm lớp')")
+        Dim idKhoa = id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa thêm lớp')")
+        Dim idNganh = id("INSERT INTO dmNganh (Ten_nganh) VALUES (N'Ngành thêm lớp')")
+        Dim idCn = id("INSERT INTO dmChuyenNganh (ID_nganh, Chuyen_nganh) VALUES (" & idNganh & ", N'CN thêm lớp')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Dim name = "LA-1"
+            Using frm As New frmLopList(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim lop = TryCast(d, frmLop)
+                                                       If lop Is Nothing Then Return
+                                                       lop.cmbID_he.SelectedValue = idHe
+                                                       lop.cmbID_khoa.SelectedValue = idKhoa
+                                                       lop.cmbID_nganh.SelectedValue = idNganh
+                                                       lop.cmbID_chuyen_nganh.SelectedValue = idCn
+                                                       lop.txtKhoa_hoc.Text = "78"
+                                                       lop.txtTen_lop.Text = name
+                                                       lop.cmdSave.PerformClick()
+                                                   End Sub)
+                frm.Show()
+                frm.cmdAdd.PerformClick()
+                Dim tree = frm.TreeViewChuyenNganh.trvLop
+                tree.SelectedNode = FindNode(tree.Nodes, "LA-1").Parent
+                Dim listed = Function() CType(frm.grdViewLop.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Ten_lop"))).ToList()
+                Assert.Equal({"LA-1"}, listed())
+                frm.grdViewLop.CurrentCell = frm.grdViewLop.Rows(0).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+                name = "LA-2"
+                frm.cmdEdit.PerformClick()
+                tree.SelectedNode = FindNode(tree.Nodes, "LA-2").Parent
+                Assert.Equal({"LA-2"}, listed())
+            End Using
+            Assert.Equal(4, seen.Count)
+            Dim row = Connect.SelectTable("SELECT ID_he, ID_khoa, ID_chuyen_nganh, Khoa_hoc FROM STU_Lop WHERE Ten_lop = N'LA-2'").Rows(0)
+            Assert.Equal({idHe, idKhoa, idCn, 78}, row.ItemArray.Select(Function(v) CInt(v)))
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE Ten_lop IN (N'LA-1', N'LA-2')")
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmNganh WHERE ID_nganh = " & idNganh)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
+    ' The subject import's template: a workbook with the template sheet first and the subjects the catalogue holds.
+    <Fact>
+    Public Sub ImportMonHoc_WritesTheTemplateWithTheSubjectCatalogue()
+        Connect.Execute("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'MAU-01', N'Môn trong mẫu')")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "mau_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmImportMonHoc(),
+                  answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      Dim all = d.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+                                                                      Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                                                      If box Is Nothing Then Return
+                                                                      box.Text = file
+                                                                      all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                                                                  End Sub)
+                frm.Show()
+                frm.btnTai.PerformClick()
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim sheets = pkg.Workbook.Worksheets
+                Assert.Equal({"Template import môn học", "Danh mục môn học"}, {sheets(1).Name, sheets(2).Name})
+                Assert.Contains("Ky_hieu", sheets(1).Cells.Select(Function(c) c.Text))
+                Assert.Contains("Môn trong mẫu", sheets(2).Cells.Select(Function(c) c.Text))
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE Ky_hieu = N'MAU-01'")
         End Try
     End Sub
 End Class
