@@ -602,4 +602,49 @@ Public Class ScheduleScreenTests
             Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE Ky_hieu = N'Ω'")
         End Try
     End Sub
+
+    ' A placement deleted in the placement dialog is gone from the plan grid, and from the database once saved.
+    <Fact>
+    Public Sub LapKeHoachThucTapLamSang_DeletesAPlacementThroughThePlacementDialog()
+        Const namHoc As String = "2062-2063"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn xoá lâm sàng')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'XLS-LOP1', 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XLS-M1', N'Môn xoá lâm sàng', " & idBm & ")")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_tap) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 1)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLamSang (ID_kh_mon, ID_bm, Nhom, Tu_tuan, Den_tuan, Ca_hoc) VALUES (" & idKhMon & ", " & idBm & ", 1, 2, 2, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      If TypeOf d Is frmLapKeHoachThucTapLamSangOpen Then
+                                                                          d.Controls.OfType(Of ComboBox)().First().SelectedValue = "1;" & namHoc
+                                                                          d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Mở").PerformClick()
+                                                                      ElseIf TypeOf d Is frmLapKeHoachThucTapLamSangXepLop Then
+                                                                          Dim g = CType(d, frmLapKeHoachThucTapLamSangXepLop).grdViewMonLamSang
+                                                                          g.CurrentCell = g.Rows(0).Cells(0)
+                                                                          CType(d, frmLapKeHoachThucTapLamSangXepLop).cmdDelete.PerformClick()
+                                                                      ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Yes") Then
+                                                                          d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Yes").PerformClick()
+                                                                      End If
+                                                                  End Sub), frm As New frmLapKeHoachThucTapLamSangList()
+                frm.Show()
+                frm.cmdOpen.PerformClick()
+                Dim fg = frm.fg
+                Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Bo_mon")) = "Bộ môn xoá lâm sàng")
+                Assert.Equal("XLS-LOP1", Convert.ToString(fg(r, "T." & plan(2))))
+                fg.Select(r, fg.Cols.IndexOf("T." & plan(2)))
+                frm.cmdKeHoach.PerformClick()
+                Assert.Equal("", Convert.ToString(fg(r, "T." & plan(2))))
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class

@@ -122,9 +122,10 @@ Namespace ESS.Bussines
             mHoc_ky = Hoc_ky : mNam_hoc = If(Nam_hoc, "") : mCa_hoc = Ca_hoc
         End Sub
 
-        ' The term's subject plans of a department that have practice weeks (Thuc_tap), with their class.
+        ' The term's subject plans of a department that have practice weeks (Thuc_tap), with their class and placement (weeks as text:
+        ' the placement dialog blanks them when it deletes one).
         Public Function Load_MonHocLamSang(Hoc_ky As Integer, Nam_hoc As String, ID_bm As Integer) As DataTable
-            Return Q("SELECT CAST(0 AS BIT) AS Chon, km.ID_kh_mon, km.ID_lop, l.Ten_lop, dm.ID_bm, dm.Ten_mon, km.Thuc_tap, ls.ID_kh_ls, ls.Tu_tuan, ls.Den_tuan, ls.Nhom FROM PLAN_KeHoachMon km " &
+            Return Q("SELECT CAST(0 AS BIT) AS Chon, km.ID_kh_mon, km.ID_lop, l.Ten_lop, dm.ID_bm, dm.Ten_mon, km.Thuc_tap, ls.ID_kh_ls, CONVERT(NVARCHAR(10), ls.Tu_tuan) AS Tu_tuan, CONVERT(NVARCHAR(10), ls.Den_tuan) AS Den_tuan, ls.Nhom FROM PLAN_KeHoachMon km " &
                      "JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc dm ON dm.ID_mon = km.ID_mon LEFT JOIN PLAN_KeHoachLamSang ls ON ls.ID_kh_mon = km.ID_kh_mon " &
                      "WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh AND dm.ID_bm = @bm AND ISNULL(km.Thuc_tap,0) > 0 ORDER BY l.Ten_lop", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@bm", ID_bm))
         End Function
