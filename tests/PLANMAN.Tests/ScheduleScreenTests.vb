@@ -56,7 +56,9 @@ Public Class ScheduleScreenTests
             Dim tc = Connect.SelectTable("SELECT l.Ten_lop_hp, s.Tu_ngay FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & kyTo & " AND l.ID_lops = N'" & lopTo & "'")
             Assert.Equal("SCM1_SC-LOP-B", tc.Rows(0)(0))
             Assert.Equal(New Date(y + 1, 9, 3), CDate(tc.Rows(0)(1)))
+            Assert.Equal({lopTo}, Connect.SelectTable("SELECT p.ID_lop FROM PLAN_PhamViDangKyLop_TC p JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = p.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & kyTo).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
         Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & "))")
             Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & "))")
             Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & ")")
             Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon)
@@ -645,6 +647,62 @@ Public Class ScheduleScreenTests
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
             PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Copying only the credit classes: a class merged over the old cohort's two classes becomes a merged class of the two
+    ' matched classes of the next cohort ("<subject>_<first class>_Ghep 1") with its sessions, open to those two classes.
+    <Fact>
+    Public Sub SaoChepAllNamCuSangNamMoi_CopiesAMergedCreditClassToTheMatchedClasses()
+        Dim y = Date.Today.Year + 3
+        Dim nhFrom = y & "-" & (y + 1), nhTo = (y + 1) & "-" & (y + 2)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SG-M1', N'Môn ghép sao chép')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (Ghi_chu) VALUES (N'CTĐT ghép')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 3, 2)")
+        Dim lop = Function(ten As String, k As Integer) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, Khoa_hoc, Nien_khoa, ID_dt, Ra_truong) VALUES (N'" & ten & "', 9902, 9902, " & k & ", N'" & k & "-" & (k + 4) & "', " & idDt & ", 0)")
+        Dim lops = {lop("SG-A1", y - 1), lop("SG-A2", y - 1), lop("SG-B1", y), lop("SG-B2", y)}
+        Dim khTo = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & nhTo & "')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & khTo & ", 1, '" & (y + 1) & "-09-03', '" & (y + 1) & "-09-09')")
+        Dim dot = Function(nh As String) NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & nh & "', 1, '" & nh.Substring(0, 4) & "-09-01', '" & nh.Substring(0, 4) & "-12-31')")
+        Dim kyFrom = dot(nhFrom), kyTo = dot(nhTo)
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, Ky_hieu_lop_tc, ID_mon, So_tin_chi, He_so) VALUES (" & kyFrom & ", N'SGM1', " & idMon & ", 2, 1)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, So_sv_max, Huy_lop) VALUES (" & monTc & ", N'SGM1_Ghep', N'" & lops(0) & "," & lops(1) & "', 80, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 4, 0, 2, 1, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer = PlanTests.OnModal(New List(Of String)), frm As New frmSaoChepAllNamCuSangNamMoi()
+                frm.Show()
+                frm.cmbHoc_ky_from.SelectedValue = 1
+                frm.cmbHoc_ky_to.SelectedValue = 1
+                frm.cmbNam_hoc_from.SelectedValue = y
+                frm.cmbNam_hoc_to.SelectedValue = y + 1
+                frm.cmbDotFrom.SelectedValue = kyFrom
+                frm.cmbDotTo.SelectedValue = kyTo
+                frm.btnKhopDanhSach.PerformClick()
+                Assert.Equal({"SG-A1>SG-B1", "SG-A2>SG-B2"}, Enumerable.Range(0, frm.grvDanhSach.RowCount).Select(Function(i) CStr(frm.grvDanhSach.GetRowCellValue(i, "Ten_lop_from")) & ">" & CStr(frm.grvDanhSach.GetRowCellValue(i, "Ten_lop_to"))))
+                frm.ckAll.Checked = True
+                frm.btnImportLopTinChi.PerformClick()
+            End Using
+            Dim tc = Connect.SelectTable("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.ID_lops, s.Tu_ngay FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & kyTo)
+            Assert.Equal(1, tc.Rows.Count)
+            Assert.Equal({"SG-M1_SG-B1_Ghep 1", lops(2) & "," & lops(3)}, {CStr(tc.Rows(0)(1)), CStr(tc.Rows(0)(2))})
+            Assert.Equal(New Date(y + 1, 9, 3), CDate(tc.Rows(0)(3)))
+            Assert.Equal({lops(2), lops(3)}, Connect.SelectTable("SELECT ID_lop FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & CInt(tc.Rows(0)(0)) & " ORDER BY ID_lop").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        Finally
+            Dim ofMon = " IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & "))"
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc" & ofMon)
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc" & ofMon)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc" & ofMon)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky IN (" & kyFrom & ", " & kyTo & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & khTo)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & khTo)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
         End Try
     End Sub
 End Class

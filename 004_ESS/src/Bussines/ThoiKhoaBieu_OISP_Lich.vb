@@ -214,13 +214,12 @@ Namespace ESS.Bussines
         End Function
 
         ' ---- keeping classes in step with their sessions ----
-        ' Registration scope of a class: the administrative classes of dtLop (column ID_lop), else those of its ID_lops.
+        ' Registration scope of a class: the administrative classes of its ID_lops (those found in dtLop, the class table, when given).
         Public Sub CapNhatPhamViDangKy(ID_lop_tc As Integer, Optional dtLop As DataTable = Nothing)
-            Dim lops As IEnumerable(Of Integer)
+            Dim lops As IEnumerable(Of Integer) = Str(mdlDb.S("SELECT ID_lops FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = @l", P("@l", ID_lop_tc))).Split(","c).Where(Function(x) IsNumeric(x)).Select(Function(x) CInt(x)).Distinct
             If dtLop IsNot Nothing AndAlso dtLop.Columns.Contains("ID_lop") Then
-                lops = dtLop.Rows.Cast(Of DataRow).Select(Function(r) N(r("ID_lop"))).Where(Function(x) x > 0).Distinct
-            Else
-                lops = Str(mdlDb.S("SELECT ID_lops FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = @l", P("@l", ID_lop_tc))).Split(","c).Where(Function(x) IsNumeric(x)).Select(Function(x) CInt(x)).Distinct
+                Dim known As New HashSet(Of Integer)(dtLop.Rows.Cast(Of DataRow).Select(Function(r) N(r("ID_lop"))))
+                lops = lops.Where(Function(x) known.Contains(x))
             End If
             X("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = @l", P("@l", ID_lop_tc))
             For Each lop In lops.ToList
