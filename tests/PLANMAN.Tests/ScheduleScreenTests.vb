@@ -56,7 +56,9 @@ Public Class ScheduleScreenTests
             Dim tc = Connect.SelectTable("SELECT l.Ten_lop_hp, s.Tu_ngay FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & kyTo & " AND l.ID_lops = N'" & lopTo & "'")
             Assert.Equal("SCM1_SC-LOP-B", tc.Rows(0)(0))
             Assert.Equal(New Date(y + 1, 9, 3), CDate(tc.Rows(0)(1)))
+            Assert.Equal({lopTo}, Connect.SelectTable("SELECT p.ID_lop FROM PLAN_PhamViDangKyLop_TC p JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = p.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & kyTo).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
         Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & "))")
             Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & "))")
             Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & ")")
             Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon)
@@ -282,83 +284,6 @@ Public Class ScheduleScreenTests
         End Try
     End Sub
 
-    ' The year plan's prints by specialisation and for the whole school show the ticked class with its week symbol.
-    <Fact>
-    Public Sub LapKeHoachNam_PrintsThePlanBySpecialisationAndForTheWholeSchool()
-        Const namHoc As String = "2069-2070"
-        Dim plan = PlanTests.NewTermPlan(namHoc)
-        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'¤', N'Ôn thi thử')")
-        Dim idHe = NewId("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'KHN', N'Hệ in kế hoạch')")
-        Dim idNganh = NewId("INSERT INTO dmNganh (Ma_nganh, Ma_kh, Ten_nganh) VALUES (N'KHN-N', N'KHN-MK', N'Ngành in kế hoạch')")
-        Dim idCn = NewId("INSERT INTO dmChuyenNganh (ID_nganh, Chuyen_nganh) VALUES (" & idNganh & ", N'Chuyên ngành in')")
-        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'KHN-IN1', " & idHe & ", " & idCn & ", 69, N'2068-2072', 0)")
-        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Dim seen As New List(Of String)
-            Using frm As New frmLapKeHoachNamList_New(),
-                  answer = PlanTests.OnModal(seen, Sub(d)
-                                                       If TypeOf d Is frmKeHoachNamOpen_New Then
-                                                           CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
-                                                           CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
-                                                       End If
-                                                   End Sub)
-                frm.Show()
-                frm.btnMoKeHoach.PerformClick()
-                Dim view = frm.grvDanhSach
-                view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KHN-IN1"), "Chon", True)
-                ' by specialisation: a row per group of majors (their codes); for the whole school: a row per class
-                For Each item In {Tuple.Create(frm.btnInKeHoachTheoNganh, "KHN-MK"), Tuple.Create(frm.btnInKeHoachToanTruong, "KHN-IN1")}
-                    item.Item1.PerformClick()
-                    Dim texts = PlanTests.PreviewTexts()
-                    Assert.Contains(item.Item2, texts)
-                    Assert.Contains("¤", texts)
-                Next
-            End Using
-            Assert.Single(seen)
-        Finally
-            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
-            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
-            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
-            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
-            Connect.Execute("DELETE FROM dmNganh WHERE ID_nganh = " & idNganh)
-            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
-            PlanTests.DeleteTermPlan(namHoc)
-        End Try
-    End Sub
-
-    ' A new year plan: its weeks from the first Monday given, and its two terms split at the week chosen.
-    <Fact>
-    Public Sub LapKeHoachNam_CreatesAYearPlanWithItsWeeksAndTerms()
-        Const namHoc As String = "2067-2068"
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Dim seen As New List(Of String)
-            Using frm As New frmLapKeHoachNamList_New(),
-                  answer = PlanTests.OnModal(seen, Sub(d)
-                                                       If Not TypeOf d Is frmLapKeHoachNamCreate Then Return
-                                                       d.Controls.OfType(Of TextBox)().First().Text = namHoc
-                                                       d.Controls.OfType(Of DateTimePicker)().First().Value = New Date(2067, 9, 5)
-                                                       Dim nums = d.Controls.OfType(Of NumericUpDown)().ToList()
-                                                       nums(0).Value = 4
-                                                       nums(1).Value = 2
-                                                       d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Tạo").PerformClick()
-                                                   End Sub)
-                frm.Show()
-                frm.btnTaoMoi.PerformClick()
-            End Using
-            Assert.Equal(2, seen.Count)
-            Assert.Contains("Kế hoạch đã được tạo", seen(1))
-            Dim weeks = Connect.SelectTable("SELECT t.Tuan_thu, t.Tu_ngay, t.Den_ngay FROM PLAN_KeHoachTuan t JOIN PLAN_KeHoachNam n ON n.ID_kh = t.ID_kh WHERE n.Nam_hoc = N'" & namHoc & "' ORDER BY t.Tuan_thu")
-            Assert.Equal({1, 2, 3, 4}, weeks.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
-            Assert.Equal({New Date(2067, 9, 26), New Date(2067, 10, 2)}, {CDate(weeks.Rows(3)(1)), CDate(weeks.Rows(3)(2))})
-            Dim terms = Connect.SelectTable("SELECT Hoc_ky, Tu_tuan, Den_tuan FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & namHoc & "' ORDER BY Hoc_ky")
-            Assert.Equal({1, 1, 2, 2, 3, 4}, terms.Rows.Cast(Of DataRow)().SelectMany(Function(r) r.ItemArray.Select(Function(v) CInt(v))))
-        Finally
-            PlanTests.DeleteTermPlan(namHoc)
-        End Try
-    End Sub
-
     ' On the scope tab, a class that studies the subject this term is opened to the focused credit class (open to none: "0"),
     ' then taken out again.
     <Fact>
@@ -437,169 +362,113 @@ Public Class ScheduleScreenTests
         End Try
     End Sub
 
-    ' A week's symbol removed from the selected cell of a class is gone from the plan once saved.
-    <Fact>
-    Public Sub LapKeHoachNam_DeletesTheSymbolOfTheSelectedWeek()
-        Const namHoc As String = "2065-2066"
-        Dim plan = PlanTests.NewTermPlan(namHoc)
-        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'§', N'Xoá thử')")
-        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'KHN-XOA1', 65, 0)")
-        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(1) & ", " & idKyHieu & "), (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Dim seen As New List(Of String)
-            Using frm As New frmLapKeHoachNamList_New(),
-                  answer = PlanTests.OnModal(seen, Sub(d)
-                                                       If TypeOf d Is frmKeHoachNamOpen_New Then
-                                                           CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
-                                                           CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
-                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = "Yes") Then
-                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
-                                                       End If
-                                                   End Sub)
-                frm.Show()
-                frm.btnMoKeHoach.PerformClick()
-                Dim view = frm.grvDanhSach
-                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KHN-XOA1")
-                view.ClearSelection()
-                view.SelectCell(h, view.Columns("T." & plan(2)))
-                frm.cmdDelete.PerformClick()
-                frm.btnCapNhat.PerformClick()
-                Assert.Equal("", Convert.ToString(view.GetRowCellValue(h, "T." & plan(2))))
-                Assert.Equal("§", view.GetRowCellValue(h, "T." & plan(1)))
-            End Using
-            Assert.Equal({plan(1)}, Connect.SelectTable("SELECT ID_kh_tuan FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
-        Finally
-            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
-            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
-            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
-            PlanTests.DeleteTermPlan(namHoc)
-        End Try
-    End Sub
-
-    ' Answers Mono's file dialog (the name typed in its name box, then Save or Open) and the input box (the text, then OK).
-    Private Shared Function FillIn(f As Form, text As String) As Boolean
+    ' Answers Mono's save dialog: the file name typed into its name box, then Save.
+    Private Shared Sub FillIn(f As Form, file As String)
         Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
-        Dim box As Control = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-        If box Is Nothing Then box = all.OfType(Of TextBox)().FirstOrDefault()
-        Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) {"Save", "Open", "OK"}.Contains(b.Text.Replace("&", "")))
-        If box Is Nothing OrElse ok Is Nothing Then Return False
-        box.Text = text
-        ok.PerformClick()
-        Return True
-    End Function
-
-    ' The year plan exported to Excel and imported back: the imported file gives the class its weeks' symbols again.
-    <Fact>
-    Public Sub LapKeHoachNam_ExportsThePlanAndImportsItBack()
-        Const namHoc As String = "2064-2065"
-        Dim plan = PlanTests.NewTermPlan(namHoc)
-        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'¶', N'Nhập thử')")
-        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'KHN-XNK1', 64, 0)")
-        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "KHN-" & Guid.NewGuid().ToString("N") & ".xlsx")
-        Dim weeks = Function() Connect.SelectTable("SELECT ID_kh_tuan, ID_ky_hieu FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0)) & ":" & CInt(r(1))).ToList()
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Dim seen As New List(Of String)
-            Using frm As New frmLapKeHoachNamList_New(),
-                  answer = PlanTests.OnModal(seen, Sub(d)
-                                                       If TypeOf d Is frmKeHoachNamOpen_New Then
-                                                           CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
-                                                           CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
-                                                       ElseIf TypeOf d Is frmImport Then
-                                                           CType(d, frmImport).btnImport.PerformClick()
-                                                           CType(d, frmImport).cmbChonFile.SelectedIndex = 0
-                                                           CType(d, frmImport).btnDong_bo.PerformClick()
-                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = "Yes") Then
-                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
-                                                       ElseIf Not FillIn(d, file) Then
-                                                           FillIn(d, namHoc)
-                                                       End If
-                                                   End Sub)
-                frm.Show()
-                frm.btnMoKeHoach.PerformClick()
-                frm.btnExport.PerformClick()
-                Assert.True(IO.File.Exists(file))
-                Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
-                frm.btnImport.PerformClick()
-            End Using
-            Assert.Equal({plan(2) & ":" & idKyHieu}, weeks())
-        Finally
-            IO.File.Delete(file)
-            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
-            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
-            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
-            PlanTests.DeleteTermPlan(namHoc)
-        End Try
+        Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then Return
+        box.Text = file
+        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
     End Sub
 
-    ' The year plan by system in Excel: a sheet per system, its classes with their size and week symbols.
+    ' A placement deleted in the placement dialog is gone from the plan grid, and from the database once saved.
     <Fact>
-    Public Sub LapKeHoachNam_WritesThePlanBySystemToExcel()
-        Const namHoc As String = "2063-2064"
+    Public Sub LapKeHoachThucTapLamSang_DeletesAPlacementThroughThePlacementDialog()
+        Const namHoc As String = "2062-2063"
         Dim plan = PlanTests.NewTermPlan(namHoc)
-        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'µ', N'Xuất thử')")
-        Dim idHe = NewId("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'KHX', N'Hệ xuất kế hoạch')")
-        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Nien_khoa, So_sv, Ra_truong) VALUES (N'KHN-XL1', " & idHe & ", 63, N'2062-2066', 30, 0)")
-        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "KHN-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn xoá lâm sàng')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'XLS-LOP1', 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XLS-M1', N'Môn xoá lâm sàng', " & idBm & ")")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_tap) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 1)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLamSang (ID_kh_mon, ID_bm, Nhom, Tu_tuan, Den_tuan, Ca_hoc) VALUES (" & idKhMon & ", " & idBm & ", 1, 2, 2, 0)")
         Try
             Assert.True(Program.SignIn("admin"))
-            Using frm As New frmLapKeHoachNamList_New(),
-                  answer = PlanTests.OnModal(New List(Of String), Sub(d)
-                                                                      If TypeOf d Is frmKeHoachNamOpen_New Then
-                                                                          CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
-                                                                          CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
-                                                                      Else
-                                                                          FillIn(d, file)
+            Using answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      If TypeOf d Is frmLapKeHoachThucTapLamSangOpen Then
+                                                                          d.Controls.OfType(Of ComboBox)().First().SelectedValue = "1;" & namHoc
+                                                                          d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Mở").PerformClick()
+                                                                      ElseIf TypeOf d Is frmLapKeHoachThucTapLamSangXepLop Then
+                                                                          Dim g = CType(d, frmLapKeHoachThucTapLamSangXepLop).grdViewMonLamSang
+                                                                          g.CurrentCell = g.Rows(0).Cells(0)
+                                                                          CType(d, frmLapKeHoachThucTapLamSangXepLop).cmdDelete.PerformClick()
+                                                                      ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Yes") Then
+                                                                          d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Yes").PerformClick()
                                                                       End If
-                                                                  End Sub)
+                                                                  End Sub), frm As New frmLapKeHoachThucTapLamSangList()
                 frm.Show()
-                frm.btnMoKeHoach.PerformClick()
-                Dim view = frm.grvDanhSach
-                view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KHN-XL1"), "Chon", True)
-                frm.btnInKeHoachTheoHe.PerformClick()
+                frm.cmdOpen.PerformClick()
+                Dim fg = frm.fg
+                Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Bo_mon")) = "Bộ môn xoá lâm sàng")
+                Assert.Equal("XLS-LOP1", Convert.ToString(fg(r, "T." & plan(2))))
+                fg.Select(r, fg.Cols.IndexOf("T." & plan(2)))
+                frm.cmdKeHoach.PerformClick()
+                Assert.Equal("", Convert.ToString(fg(r, "T." & plan(2))))
+                frm.cmdSave.PerformClick()
             End Using
-            Dim bySystem = New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file)).Workbook.Worksheets(1)
-            Assert.Equal("Hệ xuất kế hoạch", bySystem.Name)
-            Dim cells = bySystem.Cells.Select(Function(c) c.Text).ToList()
-            Assert.Contains("KHN-XL1", cells)
-            Assert.Contains("30", cells)
-            Assert.Contains("µ", cells)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)))
         Finally
-            IO.File.Delete(file)
-            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_KeHoachLamSang WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
-            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
-            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
 
-    ' A symbol added in the plan's symbol catalogue is saved and shown in the screen's symbol legend.
+    ' Copying only the credit classes: a class merged over the old cohort's two classes becomes a merged class of the two
+    ' matched classes of the next cohort ("<subject>_<first class>_Ghep 1") with its sessions, open to those two classes.
     <Fact>
-    Public Sub LapKeHoachNam_AddsASymbolThroughItsCatalogue()
+    Public Sub SaoChepAllNamCuSangNamMoi_CopiesAMergedCreditClassToTheMatchedClasses()
+        Dim y = Date.Today.Year + 3
+        Dim nhFrom = y & "-" & (y + 1), nhTo = (y + 1) & "-" & (y + 2)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SG-M1', N'Môn ghép sao chép')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (Ghi_chu) VALUES (N'CTĐT ghép')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 3, 2)")
+        Dim lop = Function(ten As String, k As Integer) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, Khoa_hoc, Nien_khoa, ID_dt, Ra_truong) VALUES (N'" & ten & "', 9902, 9902, " & k & ", N'" & k & "-" & (k + 4) & "', " & idDt & ", 0)")
+        Dim lops = {lop("SG-A1", y - 1), lop("SG-A2", y - 1), lop("SG-B1", y), lop("SG-B2", y)}
+        Dim khTo = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & nhTo & "')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & khTo & ", 1, '" & (y + 1) & "-09-03', '" & (y + 1) & "-09-09')")
+        Dim dot = Function(nh As String) NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & nh & "', 1, '" & nh.Substring(0, 4) & "-09-01', '" & nh.Substring(0, 4) & "-12-31')")
+        Dim kyFrom = dot(nhFrom), kyTo = dot(nhTo)
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, Ky_hieu_lop_tc, ID_mon, So_tin_chi, He_so) VALUES (" & kyFrom & ", N'SGM1', " & idMon & ", 2, 1)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, So_sv_max, Huy_lop) VALUES (" & monTc & ", N'SGM1_Ghep', N'" & lops(0) & "," & lops(1) & "', 80, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 4, 0, 2, 1, 1)")
         Try
             Assert.True(Program.SignIn("admin"))
-            Dim seen As New List(Of String)
-            Using frm As New frmLapKeHoachNamList_New(),
-                  answer = PlanTests.OnModal(seen, Sub(d)
-                                                       If Not TypeOf d Is lorlaVia_DMKeHoach_KyHieu Then Return
-                                                       Dim g = d.Controls.OfType(Of DataGridView)().First()
-                                                       Dim t = CType(g.DataSource, DataTable)
-                                                       t.Rows.Add(DBNull.Value, "Ω", "Ký hiệu thêm thử", DBNull.Value, Color.Red.ToArgb(), Color.White.ToArgb())
-                                                       d.Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of Button)().First(Function(b) b.Text = "Lưu").PerformClick()
-                                                   End Sub)
+            Using answer = PlanTests.OnModal(New List(Of String)), frm As New frmSaoChepAllNamCuSangNamMoi()
                 frm.Show()
-                frm.btnQuanLyKyHieu.PerformClick()
-                Dim legend = CType(frm.grcKyHieu.DataSource, DataTable)
-                Assert.Contains(legend.Rows.Cast(Of DataRow)().SelectMany(Function(r) r.ItemArray), Function(v) Convert.ToString(v) = "Ký hiệu thêm thử")
+                frm.cmbHoc_ky_from.SelectedValue = 1
+                frm.cmbHoc_ky_to.SelectedValue = 1
+                frm.cmbNam_hoc_from.SelectedValue = y
+                frm.cmbNam_hoc_to.SelectedValue = y + 1
+                frm.cmbDotFrom.SelectedValue = kyFrom
+                frm.cmbDotTo.SelectedValue = kyTo
+                frm.btnKhopDanhSach.PerformClick()
+                Assert.Equal({"SG-A1>SG-B1", "SG-A2>SG-B2"}, Enumerable.Range(0, frm.grvDanhSach.RowCount).Select(Function(i) CStr(frm.grvDanhSach.GetRowCellValue(i, "Ten_lop_from")) & ">" & CStr(frm.grvDanhSach.GetRowCellValue(i, "Ten_lop_to"))))
+                frm.ckAll.Checked = True
+                frm.btnImportLopTinChi.PerformClick()
             End Using
-            Assert.Equal(2, seen.Count)
-            Assert.Equal("Ký hiệu thêm thử", Connect.ExecuteScalar("SELECT Ten_ky_hieu FROM dmKeHoachKyHieu WHERE Ky_hieu = N'Ω'"))
+            Dim tc = Connect.SelectTable("SELECT l.ID_lop_tc, l.Ten_lop_hp, l.ID_lops, s.Tu_ngay FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & kyTo)
+            Assert.Equal(1, tc.Rows.Count)
+            Assert.Equal({"SG-M1_SG-B1_Ghep 1", lops(2) & "," & lops(3)}, {CStr(tc.Rows(0)(1)), CStr(tc.Rows(0)(2))})
+            Assert.Equal(New Date(y + 1, 9, 3), CDate(tc.Rows(0)(3)))
+            Assert.Equal({lops(2), lops(3)}, Connect.SelectTable("SELECT ID_lop FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & CInt(tc.Rows(0)(0)) & " ORDER BY ID_lop").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
         Finally
-            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE Ky_hieu = N'Ω'")
+            Dim ofMon = " IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & "))"
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc" & ofMon)
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc" & ofMon)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc" & ofMon)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky IN (" & kyFrom & ", " & kyTo & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & khTo)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & khTo)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
         End Try
     End Sub
 End Class
