@@ -18,7 +18,7 @@ Public Class DirectoryScreenTests
     ''' <summary>Runs press; the n-th modal form of the program that opens is handed to steps(n) on a turn of the
     ''' message loop of its own (so a step may open the next one) and closed after it (a step's failure is thrown at the end); other dialogs (message
     ''' boxes) are recorded in the list returned and answered through the first button that answer names
-    ''' ("Yes,OK=5": Yes, or OK after typing 5 in the text box), or closed.</summary>
+    ''' ("Yes,OK=5,Save=x.xlsx": Yes, or OK after typing 5 in the text box, or Save after typing the file name), or closed.</summary>
     Friend Shared Function Steps(press As Action, answer As String, ParamArray handlers() As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String), taken As New List(Of Form), failure As Exception = Nothing
         Using timer As New Timer With {.Interval = 50}
@@ -37,10 +37,12 @@ Public Class DirectoryScreenTests
                                                              End Sub)
                                            Else
                                                seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                                               Dim a = answer.Split(","c).Select(Function(x) x.Split("="c)).FirstOrDefault(Function(x) f.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = x(0)))
+                                               Dim all = Descendants(f)
+                                               Dim a = answer.Split(","c).Select(Function(x) x.Split("="c)).FirstOrDefault(Function(x) all.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = x(0)))
                                                If a Is Nothing Then f.Close() : Continue For
-                                               If a.Length > 1 AndAlso f.Controls.OfType(Of TextBox)().Any() Then f.Controls.OfType(Of TextBox)().First().Text = a(1)
-                                               f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = a(0)).PerformClick()
+                                               Dim box = If(all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown), all.OfType(Of TextBox)().FirstOrDefault())
+                                               If a.Length > 1 AndAlso box IsNot Nothing Then box.Text = a(1)
+                                               all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = a(0)).PerformClick()
                                            End If
                                        Next
                                    End Sub
@@ -51,6 +53,10 @@ Public Class DirectoryScreenTests
         taken.ForEach(Sub(f) f.Dispose())
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Return seen
+    End Function
+
+    Private Shared Function Descendants(c As Control) As List(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Descendants(x))).ToList()
     End Function
 
     <Fact>

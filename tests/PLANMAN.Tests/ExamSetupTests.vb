@@ -433,4 +433,49 @@ Public Class ExamSetupTests
                             "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc)
         End Try
     End Sub
+    ' The template of the period's exam sessions, one column per unit, is exported; the numbers typed in it are imported.
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_ExportsTheSessionsTemplate_AndImportsTheUnitsTypedCounts()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "gancb_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ma_dv, Ten_dv, ID_dv_cha) VALUES (N'DV-IM', N'Đơn vị nhập', 0)")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (97, N'Ca nhập')" & vbCrLf & "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (97, 97, N'13 giờ 00')" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990131', 1, 0, '" & year & "-12-10', 97)")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            ' the template writes its dates day first, as the school's computers read them back
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                frm.luDot.EditValue = dot
+                DirectoryScreenTests.Steps(Sub() frm.btnXuatTemplateExcel.PerformClick(), "Save=" & file)
+                Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                    Dim ws = pkg.Workbook.Worksheets("Template Import")
+                    Assert.Equal({"10/12/" & year, "Ca nhập", "98", "13 giờ 00"}, Enumerable.Range(1, 4).Select(Function(c) ws.Cells(2, c).Text).ToArray())
+                    ws.Cells(2, Enumerable.Range(1, ws.Dimension.End.Column).First(Function(c) ws.Cells(1, c).Text = "DV-IM")).Value = 2
+                    pkg.Save()
+                End Using
+                DirectoryScreenTests.Steps(Sub() frm.btnImportCanBoDuKien.PerformClick(), "Open=" & file & ",OK",
+                    Sub(d As frmImport)
+                        d.btnImport.PerformClick()
+                        d.cmbChonFile.SelectedItem = "Template Import"
+                        d.btnDong_bo.PerformClick()
+                    End Sub)
+            End Using
+            Dim unit = Connect.SelectTable("SELECT d.So_luong, (SELECT COUNT(*) FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet c WHERE c.ID_gan_du_kien = d.ID_gan_du_kien) FROM TCT_DotThi_CanBoCoiThiDuKienDonVi d WHERE d.ID_dv = " & dv).Rows(0)
+            Assert.Equal({2, 2}, {CInt(unit(0)), CInt(unit(1))})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet WHERE ID_gan_du_kien IN (SELECT ID_gan_du_kien FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & ")" & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM dmGioThi WHERE Tiet = 97" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 97" & vbCrLf &
+                            "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
+        End Try
+    End Sub
 End Class
