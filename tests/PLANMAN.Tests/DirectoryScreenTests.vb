@@ -415,4 +415,31 @@ Public Class DirectoryScreenTests
                             "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
     End Sub
+    ' The grid export shared by the catalogue screens writes the list as shown (the file is then opened by the desktop).
+    <Fact>
+    Public Sub DanhMucGioThi_ExportsTheListToExcel()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "giothi_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (98, N'Ca xuất')" & vbCrLf & "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (79, 98, N'6 giờ 15')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioThi()
+                frm.Show()
+                ' opening the written file goes through xdg-open, which a machine without a desktop lacks
+                Steps(Sub()
+                          Try
+                              frm.btnXuatExcel.PerformClick()
+                          Catch ex As ComponentModel.Win32Exception
+                          End Try
+                      End Sub, "Save=" & file)
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim texts = pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text).ToList()
+                Assert.Contains("Ca xuất", texts)
+                Assert.Contains("6 giờ 15", texts)
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM dmGioThi WHERE Ca = 98" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 98")
+        End Try
+    End Sub
 End Class

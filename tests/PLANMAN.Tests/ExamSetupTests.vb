@@ -478,4 +478,33 @@ Public Class ExamSetupTests
                             "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
         End Try
     End Sub
+    ' The planned-invigilator screen's three lists (counts per unit, invigilators, totals) exported as one workbook.
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_ExportsItsThreeListsToExcel()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "gancbx_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ma_dv, Ten_dv, ID_dv_cha) VALUES (N'DV-XU', N'Đơn vị xuất', 0)")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (99, N'Ca xuất')" & vbCrLf & "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (99, 99, N'15 giờ 00')" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990141', 1, 0, '" & year & "-12-11', 99)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                frm.luDot.EditValue = dot
+                DirectoryScreenTests.Steps(Sub() frm.btnXuatExcel.PerformClick(), "Save=" & file)
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Assert.Equal({"Số lượng", "Chi tiết", "Tổng hợp"}, pkg.Workbook.Worksheets.Select(Function(w) w.Name).ToArray())
+                Assert.Contains(pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text), Function(t) t.Contains("Đơn vị xuất"))
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & vbCrLf & "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmGioThi WHERE Tiet = 99" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 99" & vbCrLf & "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
+        End Try
+    End Sub
 End Class
