@@ -442,4 +442,54 @@ Public Class DirectoryScreenTests
             Connect.Execute("DELETE FROM dmGioThi WHERE Ca = 98" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 98")
         End Try
     End Sub
+    ' The automatic registration of the ticked classes: each student goes into the class's credit class, unless already in it.
+    <Fact>
+    Public Sub DangKyLopHocPhanTinChiChoNhieu_RegistersTheTickedClassesStudentsAutomatically()
+        Const namHoc As String = "2096-2097"
+        Dim he = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'TD-Hệ')")
+        Dim khoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'TD-Khoa')")
+        Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'TD-CN')")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, Khoa_hoc, Ra_truong) VALUES (N'TD-Lớp', " & he & ", " & khoa & ", " & cn & ", 2096, 0)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '2096-09-01', '2096-12-31')")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990151, N'TD-M', N'Môn tự động')" & vbCrLf &
+                        "INSERT INTO PLAN_KeHoachMon (ID_lop, Hoc_ky, Nam_hoc, ID_mon) VALUES (" & lop & ", 1, N'" & namHoc & "', 990151)")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi) VALUES (" & ky & ", 990151, 3)")
+        Dim ltc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, ID_lops) VALUES (" & montc & ", N'TD-L1', 1, 0, N'" & lop & "')")
+        For i As Integer = 1 To 2
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'TD-SV" & i & "', N'TD" & i & "', N'Sinh viên tự động " & i & "')" & vbCrLf &
+                            "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'TD-SV" & i & "', " & lop & ", 0)")
+        Next
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Duyet) VALUES (N'TD-SV2', " & ltc & ", 0, 1)")
+        Dim log As String() = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DangKyLopHocPhanTinChiChoNhieu()
+                frm.Show()
+                frm.EssToolBarTC1.cmbNam_hoc.SelectedItem = namHoc
+                Steps(Sub() frm.btnDangKyTuDong.PerformClick(), "",
+                    Sub(d As frmDangKyTuDong)
+                        Dim classes = d.grvDanhSachLop
+                        classes.SetRowCellValue(RowOf(classes, "ID_lop", lop), "Chon", True)
+                        d.btnExcel.PerformClick()
+                        Dim until = Date.Now.AddSeconds(30)
+                        While d.grcLyDo.DataSource Is Nothing AndAlso Date.Now < until
+                            Application.DoEvents()
+                        End While
+                        log = CType(d.grcLyDo.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Ma_sv")) & ": " & CStr(r("Ly_do"))).OrderBy(Function(x) x).ToArray()
+                    End Sub)
+            End Using
+            Assert.Equal({"TD1: Đăng ký thành công.", "TD2: Đã được đăng ký từ trước."}, log)
+            Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE Huy_dang_ky = 0 AND ID_lop_tc = " & ltc)))
+        Finally
+            For i As Integer = 0 To 20
+                IO.File.Delete(IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls"))
+            Next
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & ltc & vbCrLf & "DELETE FROM STU_DanhSach WHERE ID_lop = " & lop & vbCrLf &
+                            "DELETE FROM STU_HoSoSinhVien WHERE ID_sv LIKE N'TD-SV%'" & vbCrLf & "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc & vbCrLf &
+                            "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf & "DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & lop & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon = 990151" & vbCrLf & "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky & vbCrLf &
+                            "DELETE FROM STU_Lop WHERE ID_lop = " & lop & vbCrLf & "DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn & vbCrLf &
+                            "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
+        End Try
+    End Sub
 End Class
