@@ -121,7 +121,7 @@ Public Class ExamSetupTests
     End Sub
 
     <Fact>
-    Public Sub GanCanBoCoiThiDuKien_MakesTheScheduledShifts_AndTheUnitsInvigilatorSlots()
+    Public Sub GanCanBoCoiThiDuKien_MakesTheScheduledShifts_AndTheUnitsInvigilatorSlots_AndRescansTheRooms()
         Dim year As Integer = Date.Today.Year + 4
         Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ten_dv, ID_dv_cha) VALUES (N'Đơn vị coi thi', 0)")
         Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (92, N'Ca thi thử')" & vbCrLf &
@@ -145,6 +145,10 @@ Public Class ExamSetupTests
                 view.FocusedRowHandle = h
                 view.SetRowCellValue(h, "DK." & dv, 2)
                 Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet c JOIN TCT_DotThi_CanBoCoiThiDuKienDonVi d ON d.ID_gan_du_kien = c.ID_gan_du_kien WHERE d.ID_dv = " & dv)))
+                ' a room placed later on another day gets its shift when the period is scanned again
+                Connect.Execute("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990031', 1, 0, '" & year & "-12-11', 93)")
+                frm.btnRenewCaThi.PerformClick()
+                Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & " AND Tiet = 93")))
                 Assert.Empty(answer.Seen)
             End Using
         Finally
@@ -505,6 +509,28 @@ Public Class ExamSetupTests
             Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & vbCrLf & "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf &
                             "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
                             "DELETE FROM dmGioThi WHERE Tiet = 99" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 99" & vbCrLf & "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_HidesAndRenamesTheColumnsSetInTheFieldSettings()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien()
+                frm.Show()
+                Dim column = frm.grvDanhSach.Columns.First(Function(c) c.Visible AndAlso c.FieldName <> "")
+                DirectoryScreenTests.Steps(Sub() frm.btnThietLapTruongHienThi.PerformClick(), "OK",
+                    Sub(d As frmThietLapThongTinFieldName)
+                        Dim v = d.grvDanhSach
+                        Dim h = Enumerable.Range(0, v.RowCount).First(Function(r) Equals(v.GetRowCellValue(r, "FieldName"), column.FieldName))
+                        v.SetRowCellValue(h, "isActive", False)
+                        v.SetRowCellValue(h, "Caption", "Cột đổi tên")
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.False(column.Visible)
+                Assert.Equal("Cột đổi tên", column.Caption)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GanCanBoCoiThiDuKienFieldName")
         End Try
     End Sub
 End Class
