@@ -253,6 +253,13 @@ Public Class ExamSetupTests
                     frm.btnGenToChuThi.PerformClick()
                     Dim made = Function() Connect.SelectTable("SELECT p.Ten_phong, c.So_bao_danh FROM MARK_TochucThiChiTiet_TC c JOIN MARK_ToChucThiPhong_TC p ON p.ID_phong_thi = c.ID_phong_thi JOIN MARK_TochucThi_TC t ON t.ID_thi = p.ID_thi_main WHERE t.ID_dot_thi = " & dot & " ORDER BY c.So_bao_danh")
                     Assert.Equal({"P 1:01", "P 1:02", "P 2:03"}, made().Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("So_bao_danh")).ToArray())
+                    ' the first room's candidates as generated
+                    frm.grvDanhSachPhong.FocusedRowHandle = Enumerable.Range(0, 2).First(Function(h) Equals(frm.grvDanhSachPhong.GetRowCellValue(h, "Ten_phong"), "P 1"))
+                    Dim caption As String = Nothing
+                    answers.Stop()
+                    DirectoryScreenTests.Steps(Sub() frm.btnXemDanhSachThiSinh.PerformClick(), "", Sub(d As lorlaVia_XemDanhSachThiSinh) caption = d.grvDanhSach.ViewCaption)
+                    answers.Start()
+                    Assert.Equal("Tổng số 2 sinh viên", caption)
                     ' the generated exam is withdrawn, then the subject is unlocked
                     frm.btnThuHoiLaiToChucThi.PerformClick()
                     Assert.Empty(made().Rows)
@@ -531,6 +538,26 @@ Public Class ExamSetupTests
             End Using
         Finally
             Connect.Execute("DELETE FROM PLAN_GanCanBoCoiThiDuKienFieldName")
+        End Try
+    End Sub
+    ' The ticked room's candidates are numbered by student code from the typed start, with the typed number of digits.
+    <Fact>
+    Public Sub ChiaSoLuongPhong_NumbersTheTickedRoomsCandidatesByStudentCode()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Dim room = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & k(0) & ", N'990041', 0, 0, N'P 1', 3)")
+        Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv) VALUES (" & room & ", N'00000000-0000-0000-0000-0000000000f3'), (" & room & ", N'00000000-0000-0000-0000-0000000000f1'), (" & room & ", N'00000000-0000-0000-0000-0000000000f2')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenChia(year, k(0))
+                frm.grvDanhSachPhong.SetRowCellValue(0, "Chon", True)
+                ' the three questions (order by student code, start, digits) are each answered 3
+                DirectoryScreenTests.Steps(Sub() frm.btnDanhSoBaoDanh.PerformClick(), "OK=3")
+            End Using
+            Dim numbers = Connect.SelectTable("SELECT s.Ma_sv, t.SBD FROM TCT_DotThi_ThiSinh t JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE t.ID_dot_thi_phong = " & room & " ORDER BY s.Ma_sv")
+            Assert.Equal({"CP-SV1:003", "CP-SV2:004", "CP-SV3:005"}, numbers.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)).ToArray())
+        Finally
+            RemoveChia(k)
         End Try
     End Sub
 End Class
