@@ -18,7 +18,7 @@ Public Class DirectoryScreenTests
     ''' <summary>Runs press; the n-th modal form of the program that opens is handed to steps(n) on a turn of the
     ''' message loop of its own (so a step may open the next one) and closed after it (a step's failure is thrown at the end); other dialogs (message
     ''' boxes) are recorded in the list returned and answered through the first button that answer names
-    ''' ("Yes,OK=5": Yes, or OK after typing 5 in the text box), or closed.</summary>
+    ''' ("Yes,OK=5,Save=x.xlsx": Yes, or OK after typing 5 in the text box, or Save after typing the file name), or closed.</summary>
     Friend Shared Function Steps(press As Action, answer As String, ParamArray handlers() As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String), taken As New List(Of Form), failure As Exception = Nothing
         Using timer As New Timer With {.Interval = 50}
@@ -37,10 +37,12 @@ Public Class DirectoryScreenTests
                                                              End Sub)
                                            Else
                                                seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                                               Dim a = answer.Split(","c).Select(Function(x) x.Split("="c)).FirstOrDefault(Function(x) f.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = x(0)))
+                                               Dim all = Descendants(f)
+                                               Dim a = answer.Split(","c).Select(Function(x) x.Split("="c)).FirstOrDefault(Function(x) all.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = x(0)))
                                                If a Is Nothing Then f.Close() : Continue For
-                                               If a.Length > 1 AndAlso f.Controls.OfType(Of TextBox)().Any() Then f.Controls.OfType(Of TextBox)().First().Text = a(1)
-                                               f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = a(0)).PerformClick()
+                                               Dim box = If(all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown), all.OfType(Of TextBox)().FirstOrDefault())
+                                               If a.Length > 1 AndAlso box IsNot Nothing Then box.Text = a(1)
+                                               all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = a(0)).PerformClick()
                                            End If
                                        Next
                                    End Sub
@@ -51,6 +53,10 @@ Public Class DirectoryScreenTests
         taken.ForEach(Sub(f) f.Dispose())
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Return seen
+    End Function
+
+    Private Shared Function Descendants(c As Control) As List(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Descendants(x))).ToList()
     End Function
 
     <Fact>
@@ -407,6 +413,83 @@ Public Class DirectoryScreenTests
                             "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
                             "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf &
                             "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
+    ' The grid export shared by the catalogue screens writes the list as shown (the file is then opened by the desktop).
+    <Fact>
+    Public Sub DanhMucGioThi_ExportsTheListToExcel()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "giothi_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (98, N'Ca xuất')" & vbCrLf & "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (79, 98, N'6 giờ 15')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioThi()
+                frm.Show()
+                ' opening the written file goes through xdg-open, which a machine without a desktop lacks
+                Steps(Sub()
+                          Try
+                              frm.btnXuatExcel.PerformClick()
+                          Catch ex As ComponentModel.Win32Exception
+                          End Try
+                      End Sub, "Save=" & file)
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim texts = pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text).ToList()
+                Assert.Contains("Ca xuất", texts)
+                Assert.Contains("6 giờ 15", texts)
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM dmGioThi WHERE Ca = 98" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 98")
+        End Try
+    End Sub
+    ' The automatic registration of the ticked classes: each student goes into the class's credit class, unless already in it.
+    <Fact>
+    Public Sub DangKyLopHocPhanTinChiChoNhieu_RegistersTheTickedClassesStudentsAutomatically()
+        Const namHoc As String = "2096-2097"
+        Dim he = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'TD-Hệ')")
+        Dim khoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'TD-Khoa')")
+        Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'TD-CN')")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, Khoa_hoc, Ra_truong) VALUES (N'TD-Lớp', " & he & ", " & khoa & ", " & cn & ", 2096, 0)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '2096-09-01', '2096-12-31')")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990151, N'TD-M', N'Môn tự động')" & vbCrLf &
+                        "INSERT INTO PLAN_KeHoachMon (ID_lop, Hoc_ky, Nam_hoc, ID_mon) VALUES (" & lop & ", 1, N'" & namHoc & "', 990151)")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi) VALUES (" & ky & ", 990151, 3)")
+        Dim ltc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, ID_lops) VALUES (" & montc & ", N'TD-L1', 1, 0, N'" & lop & "')")
+        For i As Integer = 1 To 2
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'TD-SV" & i & "', N'TD" & i & "', N'Sinh viên tự động " & i & "')" & vbCrLf &
+                            "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'TD-SV" & i & "', " & lop & ", 0)")
+        Next
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Duyet) VALUES (N'TD-SV2', " & ltc & ", 0, 1)")
+        Dim log As String() = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DangKyLopHocPhanTinChiChoNhieu()
+                frm.Show()
+                frm.EssToolBarTC1.cmbNam_hoc.SelectedItem = namHoc
+                Steps(Sub() frm.btnDangKyTuDong.PerformClick(), "",
+                    Sub(d As frmDangKyTuDong)
+                        Dim classes = d.grvDanhSachLop
+                        classes.SetRowCellValue(RowOf(classes, "ID_lop", lop), "Chon", True)
+                        d.btnExcel.PerformClick()
+                        Dim until = Date.Now.AddSeconds(30)
+                        While d.grcLyDo.DataSource Is Nothing AndAlso Date.Now < until
+                            Application.DoEvents()
+                        End While
+                        log = CType(d.grcLyDo.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Ma_sv")) & ": " & CStr(r("Ly_do"))).OrderBy(Function(x) x).ToArray()
+                    End Sub)
+            End Using
+            Assert.Equal({"TD1: Đăng ký thành công.", "TD2: Đã được đăng ký từ trước."}, log)
+            Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE Huy_dang_ky = 0 AND ID_lop_tc = " & ltc)))
+        Finally
+            For i As Integer = 0 To 20
+                IO.File.Delete(IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls"))
+            Next
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & ltc & vbCrLf & "DELETE FROM STU_DanhSach WHERE ID_lop = " & lop & vbCrLf &
+                            "DELETE FROM STU_HoSoSinhVien WHERE ID_sv LIKE N'TD-SV%'" & vbCrLf & "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc & vbCrLf &
+                            "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf & "DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & lop & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon = 990151" & vbCrLf & "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky & vbCrLf &
+                            "DELETE FROM STU_Lop WHERE ID_lop = " & lop & vbCrLf & "DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn & vbCrLf &
+                            "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
         End Try
     End Sub
 End Class

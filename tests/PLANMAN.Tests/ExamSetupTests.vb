@@ -121,7 +121,7 @@ Public Class ExamSetupTests
     End Sub
 
     <Fact>
-    Public Sub GanCanBoCoiThiDuKien_MakesTheScheduledShifts_AndTheUnitsInvigilatorSlots()
+    Public Sub GanCanBoCoiThiDuKien_MakesTheScheduledShifts_AndTheUnitsInvigilatorSlots_AndRescansTheRooms()
         Dim year As Integer = Date.Today.Year + 4
         Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ten_dv, ID_dv_cha) VALUES (N'Đơn vị coi thi', 0)")
         Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (92, N'Ca thi thử')" & vbCrLf &
@@ -145,6 +145,10 @@ Public Class ExamSetupTests
                 view.FocusedRowHandle = h
                 view.SetRowCellValue(h, "DK." & dv, 2)
                 Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet c JOIN TCT_DotThi_CanBoCoiThiDuKienDonVi d ON d.ID_gan_du_kien = c.ID_gan_du_kien WHERE d.ID_dv = " & dv)))
+                ' a room placed later on another day gets its shift when the period is scanned again
+                Connect.Execute("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990031', 1, 0, '" & year & "-12-11', 93)")
+                frm.btnRenewCaThi.PerformClick()
+                Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & " AND Tiet = 93")))
                 Assert.Empty(answer.Seen)
             End Using
         Finally
@@ -249,6 +253,13 @@ Public Class ExamSetupTests
                     frm.btnGenToChuThi.PerformClick()
                     Dim made = Function() Connect.SelectTable("SELECT p.Ten_phong, c.So_bao_danh FROM MARK_TochucThiChiTiet_TC c JOIN MARK_ToChucThiPhong_TC p ON p.ID_phong_thi = c.ID_phong_thi JOIN MARK_TochucThi_TC t ON t.ID_thi = p.ID_thi_main WHERE t.ID_dot_thi = " & dot & " ORDER BY c.So_bao_danh")
                     Assert.Equal({"P 1:01", "P 1:02", "P 2:03"}, made().Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_phong") & ":" & r("So_bao_danh")).ToArray())
+                    ' the first room's candidates as generated
+                    frm.grvDanhSachPhong.FocusedRowHandle = Enumerable.Range(0, 2).First(Function(h) Equals(frm.grvDanhSachPhong.GetRowCellValue(h, "Ten_phong"), "P 1"))
+                    Dim caption As String = Nothing
+                    answers.Stop()
+                    DirectoryScreenTests.Steps(Sub() frm.btnXemDanhSachThiSinh.PerformClick(), "", Sub(d As lorlaVia_XemDanhSachThiSinh) caption = d.grvDanhSach.ViewCaption)
+                    answers.Start()
+                    Assert.Equal("Tổng số 2 sinh viên", caption)
                     ' the generated exam is withdrawn, then the subject is unlocked
                     frm.btnThuHoiLaiToChucThi.PerformClick()
                     Assert.Empty(made().Rows)
@@ -431,6 +442,122 @@ Public Class ExamSetupTests
             Connect.Execute("DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
                             "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM dmMonHoc WHERE ID_mon = 990121" & vbCrLf &
                             "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc)
+        End Try
+    End Sub
+    ' The template of the period's exam sessions, one column per unit, is exported; the numbers typed in it are imported.
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_ExportsTheSessionsTemplate_AndImportsTheUnitsTypedCounts()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "gancb_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ma_dv, Ten_dv, ID_dv_cha) VALUES (N'DV-IM', N'Đơn vị nhập', 0)")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (97, N'Ca nhập')" & vbCrLf & "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (97, 97, N'13 giờ 00')" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990131', 1, 0, '" & year & "-12-10', 97)")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            ' the template writes its dates day first, as the school's computers read them back
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                frm.luDot.EditValue = dot
+                DirectoryScreenTests.Steps(Sub() frm.btnXuatTemplateExcel.PerformClick(), "Save=" & file)
+                Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                    Dim ws = pkg.Workbook.Worksheets("Template Import")
+                    Assert.Equal({"10/12/" & year, "Ca nhập", "98", "13 giờ 00"}, Enumerable.Range(1, 4).Select(Function(c) ws.Cells(2, c).Text).ToArray())
+                    ws.Cells(2, Enumerable.Range(1, ws.Dimension.End.Column).First(Function(c) ws.Cells(1, c).Text = "DV-IM")).Value = 2
+                    pkg.Save()
+                End Using
+                DirectoryScreenTests.Steps(Sub() frm.btnImportCanBoDuKien.PerformClick(), "Open=" & file & ",OK",
+                    Sub(d As frmImport)
+                        d.btnImport.PerformClick()
+                        d.cmbChonFile.SelectedItem = "Template Import"
+                        d.btnDong_bo.PerformClick()
+                    End Sub)
+            End Using
+            Dim unit = Connect.SelectTable("SELECT d.So_luong, (SELECT COUNT(*) FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet c WHERE c.ID_gan_du_kien = d.ID_gan_du_kien) FROM TCT_DotThi_CanBoCoiThiDuKienDonVi d WHERE d.ID_dv = " & dv).Rows(0)
+            Assert.Equal({2, 2}, {CInt(unit(0)), CInt(unit(1))})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet WHERE ID_gan_du_kien IN (SELECT ID_gan_du_kien FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & ")" & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM dmGioThi WHERE Tiet = 97" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 97" & vbCrLf &
+                            "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
+        End Try
+    End Sub
+    ' The planned-invigilator screen's three lists (counts per unit, invigilators, totals) exported as one workbook.
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_ExportsItsThreeListsToExcel()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "gancbx_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ma_dv, Ten_dv, ID_dv_cha) VALUES (N'DV-XU', N'Đơn vị xuất', 0)")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (99, N'Ca xuất')" & vbCrLf & "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (99, 99, N'15 giờ 00')" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990141', 1, 0, '" & year & "-12-11', 99)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                frm.luDot.EditValue = dot
+                DirectoryScreenTests.Steps(Sub() frm.btnXuatExcel.PerformClick(), "Save=" & file)
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Assert.Equal({"Số lượng", "Chi tiết", "Tổng hợp"}, pkg.Workbook.Worksheets.Select(Function(w) w.Name).ToArray())
+                Assert.Contains(pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text), Function(t) t.Contains("Đơn vị xuất"))
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & vbCrLf & "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmGioThi WHERE Tiet = 99" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 99" & vbCrLf & "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_HidesAndRenamesTheColumnsSetInTheFieldSettings()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien()
+                frm.Show()
+                Dim column = frm.grvDanhSach.Columns.First(Function(c) c.Visible AndAlso c.FieldName <> "")
+                DirectoryScreenTests.Steps(Sub() frm.btnThietLapTruongHienThi.PerformClick(), "OK",
+                    Sub(d As frmThietLapThongTinFieldName)
+                        Dim v = d.grvDanhSach
+                        Dim h = Enumerable.Range(0, v.RowCount).First(Function(r) Equals(v.GetRowCellValue(r, "FieldName"), column.FieldName))
+                        v.SetRowCellValue(h, "isActive", False)
+                        v.SetRowCellValue(h, "Caption", "Cột đổi tên")
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.False(column.Visible)
+                Assert.Equal("Cột đổi tên", column.Caption)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GanCanBoCoiThiDuKienFieldName")
+        End Try
+    End Sub
+    ' The ticked room's candidates are numbered by student code from the typed start, with the typed number of digits.
+    <Fact>
+    Public Sub ChiaSoLuongPhong_NumbersTheTickedRoomsCandidatesByStudentCode()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Dim room = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & k(0) & ", N'990041', 0, 0, N'P 1', 3)")
+        Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv) VALUES (" & room & ", N'00000000-0000-0000-0000-0000000000f3'), (" & room & ", N'00000000-0000-0000-0000-0000000000f1'), (" & room & ", N'00000000-0000-0000-0000-0000000000f2')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenChia(year, k(0))
+                frm.grvDanhSachPhong.SetRowCellValue(0, "Chon", True)
+                ' the three questions (order by student code, start, digits) are each answered 3
+                DirectoryScreenTests.Steps(Sub() frm.btnDanhSoBaoDanh.PerformClick(), "OK=3")
+            End Using
+            Dim numbers = Connect.SelectTable("SELECT s.Ma_sv, t.SBD FROM TCT_DotThi_ThiSinh t JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE t.ID_dot_thi_phong = " & room & " ORDER BY s.Ma_sv")
+            Assert.Equal({"CP-SV1:003", "CP-SV2:004", "CP-SV3:005"}, numbers.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)).ToArray())
+        Finally
+            RemoveChia(k)
         End Try
     End Sub
 End Class
