@@ -508,4 +508,38 @@ Public Class ExamOrganisationTests
             DeleteExam(ids)
         End Try
     End Sub
+
+    ' BRILERIX bags by number (the dialog opens on that mode): 2 candidates a bag, taken 1 a room at a time.
+    <Fact>
+    Public Sub ToChucThiDongTui_BRILERIX_BagsByNumberOfCandidates()
+        Dim ids = NewExam()
+        Dim school = mdlCommon.gMa_truong
+        Try
+            Assert.True(Program.SignIn("admin"))
+            mdlCommon.gMa_truong = "BRILERIX"
+            Using frm As New lorlaVia_ToChucThiDongTui(), m As New Modal(Sub(f)
+                                                                            Dim d = TryCast(f, lorlaVia_ToChucThiDongTui_ChonLoai)
+                                                                            If d Is Nothing OrElse Not d.otpDongTuiTheoSoLuong.Checked Then Return
+                                                                            d.txtSophach_tu.Text = "1"
+                                                                            d.txtTien_to.Text = "B"
+                                                                            d.txtTui_so_tu.Text = "5"
+                                                                            d.txtSo_sinhvien_Max.Text = "2"
+                                                                            d.txtSo_sv_cat.Text = "1"
+                                                                            d.cmdSave.PerformClick()
+                                                                        End Sub)
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.grvDanhSach.SelectRow(0)
+                frm.grvDanhSachPhong.SelectRow(0)
+                frm.cmdDong_tui.PerformClick()
+                Assert.Contains(m.Seen, Function(s) s.Contains("thành công"))
+            End Using
+            Dim bags = Connect.SelectTable("SELECT Tui_so, COUNT(*), MIN(So_phach) FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " GROUP BY Tui_so ORDER BY Tui_so")
+            Assert.Equal({"5:2:B1", "6:1:B3"}, bags.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)))
+        Finally
+            mdlCommon.gMa_truong = school
+            DeleteExam(ids)
+        End Try
+    End Sub
 End Class
