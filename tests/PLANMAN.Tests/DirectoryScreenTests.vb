@@ -16,10 +16,11 @@ Public Class DirectoryScreenTests
     End Function
 
     ''' <summary>Runs press; the n-th modal form of the program that opens is handed to steps(n) on a turn of the
-    ''' message loop of its own (so a step may open the next one) and closed after it; other dialogs (message
-    ''' boxes) are recorded in the list returned and answered through the button named answer (or closed).</summary>
-    Private Shared Function Steps(press As Action, answer As String, ParamArray handlers() As Action(Of Form)) As List(Of String)
-        Dim seen As New List(Of String), taken As New List(Of Form)
+    ''' message loop of its own (so a step may open the next one) and closed after it (a step's failure is thrown at the end); other dialogs (message
+    ''' boxes) are recorded in the list returned and answered through the first button that answer names
+    ''' ("Yes,OK=5": Yes, or OK after typing 5 in the text box), or closed.</summary>
+    Friend Shared Function Steps(press As Action, answer As String, ParamArray handlers() As Action(Of Form)) As List(Of String)
+        Dim seen As New List(Of String), taken As New List(Of Form), failure As Exception = Nothing
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick, Sub()
                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not taken.Contains(x)).ToList()
@@ -27,13 +28,19 @@ Public Class DirectoryScreenTests
                                                Dim handler = handlers(taken.Count)
                                                taken.Add(f)
                                                f.BeginInvoke(Sub()
-                                                                 handler(f)
+                                                                 Try
+                                                                     handler(f)
+                                                                 Catch ex As Exception
+                                                                     failure = If(failure, ex)
+                                                                 End Try
                                                                  If Not f.IsDisposed Then f.Close()
                                                              End Sub)
                                            Else
                                                seen.Add(f.Text & ": " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                                               Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
-                                               If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                               Dim a = answer.Split(","c).Select(Function(x) x.Split("="c)).FirstOrDefault(Function(x) f.Controls.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = x(0)))
+                                               If a Is Nothing Then f.Close() : Continue For
+                                               If a.Length > 1 AndAlso f.Controls.OfType(Of TextBox)().Any() Then f.Controls.OfType(Of TextBox)().First().Text = a(1)
+                                               f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = a(0)).PerformClick()
                                            End If
                                        Next
                                    End Sub
@@ -42,6 +49,7 @@ Public Class DirectoryScreenTests
         End Using
         ' the program leaves its closed dialogs undisposed; their message boxes would lay them out once their fonts are finalized
         taken.ForEach(Sub(f) f.Dispose())
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Return seen
     End Function
 
@@ -283,6 +291,122 @@ Public Class DirectoryScreenTests
                             "DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & vbCrLf & "DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & lop & vbCrLf &
                             "DELETE FROM dmMonHoc WHERE ID_mon IN (990081, 990082)" & vbCrLf & "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky IN (" & ky & ", " & newer & ")" & vbCrLf &
                             "DELETE FROM STU_Lop WHERE ID_lop = " & lop & vbCrLf & "DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
+        End Try
+    End Sub
+    ' The invigilators planned for an exam period: each room's exam with its week, day, time, candidates and two invigilators.
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_PrintsThePlannedInvigilatorsOfThePeriodsRooms()
+        Dim khoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa coi thi')")
+        Dim bm = NewId("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'BM coi thi', " & khoa & ")")
+        Dim kh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & Year & "-" & (Year + 1) & "')")
+        Dim phong = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'IN-201')")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & Year & "-" & (Year + 1) & "', N'2', '" & Year & "-12-01', '" & Year & "-12-20')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 15, '" & Year & "-12-08', '" & Year & "-12-14')" & vbCrLf &
+                        "INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (96, N'Ca in')" & vbCrLf & "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (96, 96, N'9 giờ 30')" & vbCrLf &
+                        "INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990091, N'IN-M', N'Môn in coi thi')" & vbCrLf &
+                        "INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm) VALUES (N'IN-CB1', N'IN-CB1', N'Giám thị Một', " & bm & "), (N'IN-CB2', N'IN-CB2', N'Giám thị Hai', " & bm & ")")
+        Dim room = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, Ngay_thi, Tu_tiet, Si_so, ID_phong, ID_cb_coi_thi1, ID_cb_coi_thi2) VALUES (" & dot & ", N'990091', '" & Year & "-12-10', 96, 2, " & phong & ", N'IN-CB1', N'IN-CB2')")
+        Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv) VALUES (" & room & ", N'IN-SV1'), (" & room & ", N'IN-SV2')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = dot
+                Dim seen = Steps(Sub() frm.btnDanhSachCanBoCoiThiDuKien.PerformClick(), "", Sub(d As frmTuyChonInTCT) d.btnIn.PerformClick())
+                Assert.Empty(seen)
+            End Using
+            Dim texts = PlanTests.PreviewTexts()
+            Assert.Contains("(ĐỢT II: TỪ 01/12 ĐẾN 20/12)", texts)
+            Dim row = String.Join(" ", texts.SkipWhile(Function(t) Not t.StartsWith("Tuần 15")).Take(10))
+            Dim thu = {"Chủ nhật", "Thứ hai", "Thứ ba", "Thứ tư", "Thứ năm", "Thứ sáu", "Thứ bảy"}(New Date(Year, 12, 10).DayOfWeek)
+            Assert.Equal("Tuần 15 (8 - 14/12/" & Year & ") " & thu & " 10/12/" & Year & " 9 giờ 30 IN-201 2 Khoa coi thi Khoa coi thi Giám thị Một Giám thị Hai", row)
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_gan_cb IN (SELECT ID_gan_cb FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & room & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM PLAN_GiaoVien WHERE ID_cb LIKE N'IN-CB%'" & vbCrLf & "DELETE FROM dmMonHoc WHERE ID_mon = 990091" & vbCrLf &
+                            "DELETE FROM dmGioThi WHERE Tiet = 96" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 96" & vbCrLf & "DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & kh & vbCrLf &
+                            "DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh & vbCrLf & "DELETE FROM dmPhongHoc WHERE ID_phong = " & phong & vbCrLf &
+                            "DELETE FROM dmBoMon WHERE ID_bm = " & bm & vbCrLf & "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub DanhMucCoSo_AddsACampus_AndEditsIt()
+        Connect.Execute("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'DC-CS1', N'Cơ sở có sẵn')")
+        Dim saved = Function() Connect.SelectTable("SELECT Ten_co_so, Dia_chi, isNgoai_tinh FROM dmCoSoDaoTao WHERE Ma_co_so = N'DC-CS2'")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucCoSo()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = RowOf(view, "Ma_co_so", "DC-CS1")
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn6), "",
+                    Sub(d As lorlaVia_DanhMucCoSo_Item)
+                        d.txtMa_co_so.Text = "DC-CS2"
+                        d.txtTen_co_so.Text = "Cơ sở mới"
+                        d.txtDia_chi.Text = "Số 1 phố Thử"
+                        d.chkIsNgoai_tinh.Checked = True
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Equal({"Cơ sở mới", "Số 1 phố Thử", "True"}, saved().Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+                view.FocusedRowHandle = RowOf(view, "Ma_co_so", "DC-CS2")
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn7), "",
+                    Sub(d As lorlaVia_DanhMucCoSo_Item)
+                        Assert.True(d.chkIsNgoai_tinh.Checked)
+                        d.txtTen_co_so.Text = "Cơ sở đổi tên"
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Equal("Cơ sở đổi tên", saved().Rows(0)("Ten_co_so"))
+                Assert.Equal("Cơ sở đổi tên", view.GetRowCellValue(RowOf(view, "Ma_co_so", "DC-CS2"), "Ten_co_so"))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE Ma_co_so LIKE N'DC-CS%'")
+        End Try
+    End Sub
+    ' A period's registrations are backed up, changed, brought back from the backup, and the backup is deleted.
+    <Fact>
+    Public Sub DanhSachDotDangKy_RestoresAPeriodsRegistrationsFromItsBackup_AndDeletesTheBackup()
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (2, N'" & Year & "-" & (Year + 1) & "', 1)")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky) VALUES (990101, " & ky & ")")
+        Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc) VALUES (" & montc & ")")
+        Dim reg = NewId("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (N'RS-SV1', " & loptc & ")")
+        Dim registered = Function() String.Join(",", Connect.SelectTable("SELECT ID, ID_sv FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+        Dim backup = Function() Connect.SelectTable("SELECT Ten_bang_backup FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhSachDotDangKy()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = Year
+                ' the list is read when the term changes
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = 0
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn18), "Yes")
+                Assert.Equal(1, backup().Rows.Count)
+                Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID = " & reg & vbCrLf & "INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (N'RS-SV2', " & loptc & ")")
+                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn19), "Yes",
+                    Sub(d As lorlaVia_RetoreDuLieuSinhVienDangKy)
+                        Dim press = Sub(edit As Object) CatalogueScreenTests.PressCell(d.grvDanhSach, d.grvDanhSach.Columns.First(Function(c) c.ColumnEdit Is edit))
+                        d.grvDanhSach.FocusedRowHandle = 0
+                        press(d.btnRetore)
+                        Assert.Equal(reg & ":RS-SV1", registered())
+                        press(d.btnXoa)
+                    End Sub)
+            End Using
+            Assert.Equal(0, backup().Rows.Count)
+            Assert.Empty(Connect.SelectTable("SELECT name FROM sys.tables WHERE name LIKE N'stu_danhsachloptinchi_2%'").Rows)
+        Finally
+            For Each r As DataRow In backup().Rows
+                Connect.Execute("DROP TABLE " & CStr(r(0)))
+            Next
+            Connect.Execute("DELETE FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky & vbCrLf &
+                            "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf &
+                            "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf &
+                            "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
     End Sub
 End Class

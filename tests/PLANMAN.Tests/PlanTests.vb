@@ -102,6 +102,83 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' A digit typed over the selected week cells of a subject places that many periods in each of those weeks, kept on Save.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_PlacesTypedPeriodsInTheSelectedWeeks_AndSavesThem()
+        Const namHoc As String = "2038-2039"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'XT-LOP1', 38, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'XT-M1', N'Môn xếp tay')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is frmKeHoachMonChiTietXepTiet Then CType(d, frmKeHoachMonChiTietXepTiet).cmdSave.PerformClick()
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = idKhMon)
+                view.ClearSelection()
+                view.FocusedRowHandle = h
+                view.FocusedColumn = view.Columns("T." & plan(1))
+                view.SelectCell(h, view.Columns("T." & plan(1)))
+                view.SelectCell(h, view.Columns("T." & plan(2)))
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach.Controls.OfType(Of DataGridView)().First(), {New KeyPressEventArgs("4"c)})
+                frm.barLuu.PerformClick()
+                Assert.Equal("4", view.GetRowCellValue(h, "T." & plan(2)).ToString)
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Equal({"4", "4"}, Connect.SelectTable("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " ORDER BY ID_kh_tuan").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Copying the focused class's weekly periods to the other classes chosen, for the subjects they plan too.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_CopiesAClassesWeeksToTheChosenClasses()
+        Const namHoc As String = "2036-2037"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ sao chép lớp')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN sao chép lớp')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M1', N'Môn sao chép lớp')")
+        Dim lops = {"SL-A", "SL-B"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, Khoa_hoc, Ra_truong) VALUES (N'" & t & "', " & idHe & ", " & idCn & ", 36, 0)")).ToArray()
+        Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & kms(0) & ", " & plan(1) & ", 5)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is frmKeHoachMonChiTietCopy Then
+                                                 CType(d, frmKeHoachMonChiTietCopy).cmbLopList.SetEditValue(CStr(lops(1)))
+                                                 CType(d, frmKeHoachMonChiTietCopy).cmdCopy.PerformClick()
+                                             ElseIf d.AcceptButton IsNot Nothing Then
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = kms(0))
+                frm.barSaoChepKeHoach.PerformClick()
+            End Using
+            Assert.Equal(6, seen.Count)
+            Assert.Equal(5, CInt(Connect.ExecuteScalar("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & kms(1) & " AND ID_kh_tuan = " & plan(1))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub KeHoachMonChiTiet_OpeningATermPlanWithoutSubjects_SaysSo()
         Const namHoc As String = "2092-2093"
@@ -161,6 +238,55 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' A merged class of a subject: another class's plan added to it, then taken out again, then the merged class dissolved.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_AddsAClassToAMergedClass_TakesItOut_AndDissolvesIt()
+        Const namHoc As String = "2034-2035"
+        NewTermPlan(namHoc)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GT-M1', N'Môn ghép thêm')")
+        Dim lops = {"GT-A", "GT-B", "GT-C"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'" & t & "', 34, 0)")).ToArray()
+        Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")).ToArray()
+        Dim idGhep = NewId("INSERT INTO Plan_LopGhep (Ten_lop_ghep, ID_lops, ID_kh_mons) VALUES (N'GT-A_GT-B', N'" & lops(0) & "," & lops(1) & "', N'" & kms(0) & "," & kms(1) & "')")
+        Connect.Execute("INSERT INTO PLAN_LopGhepChiTiet (ID_lop_ghep, ID_kh_mon) VALUES (" & idGhep & ", " & kms(0) & "), (" & idGhep & ", " & kms(1) & ")")
+        Connect.Execute("UPDATE PLAN_KeHoachMon SET ID_lop_ghep = " & idGhep & " WHERE ID_kh_mon IN (" & kms(0) & "," & kms(1) & ")")
+        Dim ghep = "SELECT CONCAT(ID_lops, '|', ID_kh_mons) FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is lorlaVia_LuaChonLopMonHanhChinh Then
+                                                 CType(d, lorlaVia_LuaChonLopMonHanhChinh).chkAll.Checked = True
+                                                 CType(d, lorlaVia_LuaChonLopMonHanhChinh).btnLuu.PerformClick()
+                                             ElseIf d.AcceptButton IsNot Nothing Then
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                Dim focus = Sub(km As Integer) view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = km)
+                focus(kms(0))
+                frm.btnGhepThemLop.PerformClick()
+                Assert.Equal(String.Join(",", lops) & "|" & String.Join(",", kms), Connect.ExecuteScalar(ghep))
+                Assert.Equal(idGhep, CInt(Connect.ExecuteScalar("SELECT ID_lop_ghep FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & kms(2))))
+                focus(kms(2))
+                frm.btnXoaLopKhoiLopGhep.PerformClick()
+                Assert.Equal(lops(0) & "," & lops(1) & "|" & kms(0) & "," & kms(1), Connect.ExecuteScalar(ghep))
+                focus(kms(0))
+                frm.btnXoaGhepLop.PerformClick()
+            End Using
+            Assert.Equal(7, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep)))
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT SUM(ID_lop_ghep) FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_LopGhepChiTiet WHERE ID_lop_ghep = " & idGhep)
+            Connect.Execute("DELETE FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' The specialisations' plan takes each class's subjects of the term from its curriculum, then lists them.
     <Fact>
     Public Sub KeHoachMonChuyenNganh_TakesTheTermsSubjectsFromTheCurriculum()
@@ -191,6 +317,94 @@ Public Class PlanTests
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+        End Try
+    End Sub
+
+    ' The specialisations' plan: a digit typed over the selected week cells of a subject places that many periods a week
+    ' (the last week takes what remains), saved as the subject plan's weekly periods.
+    <Fact>
+    Public Sub KeHoachMonChuyenNganh_PlacesTypedPeriodsInTheSelectedWeeks_AndSavesThem()
+        Dim nam = Date.Today.Year + 4
+        Dim namHoc = nam & "-" & (nam + 1)
+        Dim plan = NewTermPlan(namHoc)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'CNT-M1', N'Môn xếp tiết')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'CNT-LOP1', 29, 0)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 4, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmKeHoachMonChuyenNganh(), answer As New Dialogs("OK")
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = nam
+                frm.cmbHocKy.SelectedValue = 1
+                frm.btnLoad.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_mon")) = "Môn xếp tiết")
+                view.ClearSelection()
+                view.SelectCell(h, view.Columns("T_" & plan(1)))
+                view.SelectCell(h, view.Columns("T_" & plan(2)))
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach.Controls.OfType(Of DataGridView)().First(), {New KeyPressEventArgs("3"c)})
+                frm.btnSave.PerformClick()
+                Assert.Equal(1, answer.Seen.Count)
+            End Using
+            Assert.Equal({plan(1) & ":3", plan(2) & ":1"}, Connect.SelectTable("SELECT ID_kh_tuan, So_tiet_ly_thuyet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " ORDER BY ID_kh_tuan").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' The bridging-course plan: the focused plan's periods and class counts typed in, its credits taken from the curriculum.
+    <Fact>
+    Public Sub KeHoachMonChiTietLienThong_UpdatesAPlansFigures_AndItsCreditsFromTheCurriculum()
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (NULL)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LTC-M1', N'Môn liên thông số')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 3)")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ LTC')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN LTC')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa LTC')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_khoa, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'LTC-K1', " & idHe & ", " & idCn & ", " & idKhoa & ", " & idDt & ", 1, 0)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & idLop & ", " & idMon & ", 0, 30, 10, 1)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, Tu_ngay, Den_ngay, So_tiet_ly_thuyet, So_tiet_thuc_hanh) VALUES (" & idKhMon & ", 0, '2030-03-11', '2030-03-17', 4, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), value = 10
+            Using frm As New lorlaVia_KeHoachMonChiTietLienThong(),
+                  answer = OnModal(seen, Sub(d)
+                                             If d.Controls.OfType(Of TextBox)().Any() Then
+                                                 value += 1
+                                                 d.Controls.OfType(Of TextBox)().First().Text = value.ToString
+                                             End If
+                                             If d.AcceptButton IsNot Nothing Then d.AcceptButton.PerformClick()
+                                         End Sub)
+                frm.Show()
+                frm.luLop.ShowPopup()
+                Dim classes = frm.luLop.Properties.View
+                classes.SelectRow(Enumerable.Range(0, classes.RowCount).Single(Function(i) CStr(classes.GetRowCellValue(i, "Ten_lop")) = "LTC-K1"))
+                frm.luLop.ClosePopup()
+                frm.dtpTuNgay.Value = New Date(2030, 3, 4)
+                frm.dtpDenNgay.Value = New Date(2030, 3, 24)
+                frm.btnTai.PerformClick()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu")) = "LTC-M1")
+                For Each bar In {frm.btnCapNhatSoTietLyThuyet, frm.btnCapNhatSoTietThucHanh, frm.btnCapNhatSoLopThucHanh, frm.btnCapNhatSoLopLyThuyet, frm.btnCapNhatSoTinChiTheoCTDT}
+                    bar.PerformClick()
+                Next
+            End Using
+            Assert.Equal(5, seen.Count)
+            Assert.Equal("11,12,13,14,3", Connect.ExecuteScalar("SELECT CONCAT(Ly_thuyet, ',', Thuc_hanh, ',', So_top, ',', So_lop_LT, ',', So_hoc_trinh) FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
 
@@ -274,6 +488,264 @@ Public Class PlanTests
             Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
             Connect.Execute("DELETE FROM dmHe WHERE ID_he IN (" & String.Join(",", hes) & ")")
             DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Creating a year plan from the year-plan screen: the year, its weeks from the given Monday and its two terms.
+    <Fact>
+    Public Sub LapKeHoachNam_CreatesAYearPlanWithItsWeeksAndTerms()
+        Const namHoc As String = "2048-2049"
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = OnModal(seen, Sub(d)
+                                             If Not TypeOf d Is frmLapKeHoachNamCreate Then Return
+                                             d.Controls.OfType(Of TextBox)().Single().Text = namHoc
+                                             d.Controls.OfType(Of DateTimePicker)().Single().Value = New Date(2048, 9, 7)
+                                             Dim nums = d.Controls.OfType(Of NumericUpDown)().ToList()
+                                             nums(0).Value = 6
+                                             nums(1).Value = 4
+                                             d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Tạo").PerformClick()
+                                         End Sub)
+                frm.Show()
+                frm.btnTaoMoi.PerformClick()
+            End Using
+            Assert.Equal(2, seen.Count)
+            Dim idKh = CInt(Connect.ExecuteScalar("SELECT ID_kh FROM PLAN_KeHoachNam WHERE Nam_hoc = N'" & namHoc & "'"))
+            Assert.Equal(New Date(2048, 10, 12), CDate(Connect.ExecuteScalar("SELECT MAX(Tu_ngay) FROM PLAN_KeHoachTuan WHERE ID_kh = " & idKh)))
+            Assert.Equal({"1:1-4", "2:5-6"}, Connect.SelectTable("SELECT Hoc_ky, Tu_tuan, Den_tuan FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & namHoc & "' ORDER BY Hoc_ky").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & "-" & r(2)))
+        Finally
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Creating the term's plan from the subject-plan screen: each subject plan of the term still without weeks gets its
+    ' periods spread evenly over the chosen weeks.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_CreatesTheTermPlan_SpreadingEachSubjectsPeriodsOverTheWeeks()
+        Const namHoc As String = "2046-2047"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TM-LOP1', 46, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TM-M1', N'Môn tạo mới')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 9, 4)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmKeHoachMonChiTietList_New(),
+                  answer = OnModal(seen, Sub(d)
+                                             If Not TypeOf d Is frmKeHoachMonChiTietCreate Then Return
+                                             Dim c = CType(d, frmKeHoachMonChiTietCreate)
+                                             c.luHocKy.EditValue = 1
+                                             c.luNamHoc.EditValue = namHoc
+                                             c.luTuTuan.EditValue = 1
+                                             c.luDenTuan.EditValue = 2
+                                             c.cmdCreate.PerformClick()
+                                         End Sub)
+                frm.Show()
+                frm.barTaoMoi.PerformClick()
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal({"5+2", "4+2"}, Connect.SelectTable("SELECT So_tiet_ly_thuyet, So_tiet_thuc_hanh FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " ORDER BY ID_kh_tuan").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "+" & r(1)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Choosing subjects automatically for the chosen classes: the class's curriculum subjects of this term (counted from
+    ' its intake year) not yet planned are added with the curriculum's periods; then the focused one is deleted.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ChoosesTheCurriculumsTermSubjects_AndDeletesOne()
+        Const namHoc As String = "2044-2045"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'H', N'Học tự động')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (NULL)")
+        Dim mons = {"TD-A", "TD-B"}.Select(Function(k) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & k & "', N'Môn " & k & "')")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & idDt & ", " & mons(0) & ", 3, 30, 15, 3), (" & idDt & ", " & mons(1) & ", 4, 20, 0, 2)")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ chọn tự động')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_dt, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'TD-LOP1', " & idHe & ", " & idDt & ", 43, N'2043-2047', 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(1) & ", " & idKyHieu & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is lorlaVia_ChonLops Then
+                                                 Dim c = CType(d, lorlaVia_ChonLops)
+                                                 c.cmbHe.SelectedValue = idHe
+                                                 CType(c.grcDanhSachLop.DataSource, DataTable).Select("ID_lop = " & idLop)(0)("Chon") = True
+                                                 c.btnAdd.PerformClick()
+                                                 c.btnLuu.PerformClick()
+                                             ElseIf d.AcceptButton IsNot Nothing Then
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub)
+                frm.barChonMonTuDong.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "TD-LOP1")
+                Assert.Equal({"TD-A", "30", "15"}, {view.GetRowCellValue(h, "Ky_hieu"), view.GetRowCellValue(h, "Ly_thuyet")?.ToString, view.GetRowCellValue(h, "Thuc_hanh")?.ToString})
+                view.FocusedRowHandle = h
+                frm.btnMnXoaMon.PerformClick()
+            End Using
+            Assert.Equal(5, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' The focused plan's periods and class counts typed in, then its credits and periods taken back from the class's
+    ' curriculum.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_UpdatesAPlansFigures_AndTakesThemBackFromTheCurriculum()
+        Const namHoc As String = "2042-2043"
+        NewTermPlan(namHoc)
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (NULL)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'CS-M1', N'Môn cập nhật số')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 30, 15, 3)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'CS-LOP1', " & idDt & ", 42, 0)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 1, 1, 1)")
+        Dim figures = "SELECT CONCAT(Ly_thuyet, ',', Thuc_hanh, ',', So_lop_LT, ',', So_top, ',', So_hoc_trinh) FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), value = 10
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If d.Controls.OfType(Of TextBox)().Any() Then
+                                                 value += 1
+                                                 d.Controls.OfType(Of TextBox)().First().Text = value.ToString
+                                             End If
+                                             If d.AcceptButton IsNot Nothing Then d.AcceptButton.PerformClick()
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu")) = "CS-M1")
+                For Each bar In {frm.btnCapNhapSoLyThuyet, frm.btnCapNhapSoThucHanh, frm.btnCapNhapSoLopLT, frm.btnCapNhapSoLopTH}
+                    bar.PerformClick()
+                Next
+                Assert.Equal("11,12,13,14,1", Connect.ExecuteScalar(figures))
+                For Each bar In {frm.btnCapNhatSoTc, frm.btnCapNhatSoTietLyThuyetTheoCtdt, frm.btnCapNhatSoTietThucHanhTheoCtdt}
+                    bar.PerformClick()
+                Next
+            End Using
+            Assert.Equal(12, seen.Count)
+            Assert.Equal("30,15,13,14,3", Connect.ExecuteScalar(figures))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' The focused class's weekly periods of a subject copied to the other class ticked among those planning it; then the
+    ' ticked plans locked and unlocked.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_CopiesASubjectsWeeksToAnotherClass_AndLocksAndUnlocksPlans()
+        Const namHoc As String = "2040-2041"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SC-M1', N'Môn sao chép tiến độ')")
+        Dim lops = {"SC-LOP1", "SC-LOP2"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'" & t & "', 40, 0)")).ToArray()
+        Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & kms(0) & ", " & plan(2) & ", 6)")
+        Dim tick = Sub(d As Form, lop As Integer)
+                       Dim p = CType(d, lorlaVia_LuaChonLopMonHanhChinh)
+                       For Each r As DataRowView In CType(p.grvDanhSach.DataSource, DataView)
+                           r("Chon") = lop = 0 OrElse CInt(r("ID_lop")) = lop
+                       Next
+                       p.btnLuu.PerformClick()
+                   End Sub
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), lopChon = lops(1)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is lorlaVia_LuaChonLopMonHanhChinh Then
+                                                 tick(d, lopChon)
+                                             ElseIf d.AcceptButton IsNot Nothing Then
+                                                 d.AcceptButton.PerformClick()
+                                             End If
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = kms(0))
+                frm.btnSaoChepKeHoachMon.PerformClick()
+                Assert.Equal(6, CInt(Connect.ExecuteScalar("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & kms(1) & " AND ID_kh_tuan = " & plan(2))))
+                lopChon = 0
+                For Each x In {Tuple.Create(frm.btnKhoa, 2), Tuple.Create(frm.btnMoKhoa, 0)}
+                    x.Item1.PerformClick()
+                    Assert.Equal(x.Item2, CInt(Connect.ExecuteScalar("SELECT SUM(CAST(Lock AS INT)) FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)))
+                Next
+            End Using
+            Assert.Equal(12, seen.Count)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' Copying last year's plans to this year: a class of the previous intake is matched with the class of the same rank
+    ' in the next one on their common curriculum subject, and its term plan with its weekly periods is copied over.
+    <Fact>
+    Public Sub SaoChepNamCuSangNamMoi_MatchesThePreviousIntakesClasses_AndCopiesTheirPlans()
+        Dim y = Date.Today.Year - 4
+        Dim nams = {y & "-" & (y + 1), (y + 1) & "-" & (y + 2)}
+        Dim plans = nams.Select(Function(n) NewTermPlan(n)).ToArray()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ sao chép năm')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN sao chép năm')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (" & idHe & ")")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SN-M1', N'Môn sao chép năm')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 3)")
+        Dim lops = {0, 1}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_dt, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'SN-LOP" & i & "', " & idHe & ", " & idCn & ", " & idDt & ", " & (70 + i) & ", N'" & (y + i) & "-" & (y + i + 4) & "', 0)")).ToArray()
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, So_hoc_trinh) VALUES (" & lops(0) & ", " & idMon & ", 1, N'" & nams(0) & "', 30, 3)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet) VALUES (" & idKhMon & ", " & plans(0)(2) & ", 6, 6)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            mdlCommon.getGlobalHocKy = -1 ' no term kept from another screen (frmGiayBaoGiangDay keeps 0)
+            Using frm As New frmSaoChepAllNamCuSangNamMoi()
+                frm.Show()
+                frm.cmbHoc_ky_from.SelectedValue = 1
+                frm.cmbHoc_ky_to.SelectedValue = 1
+                frm.cmbNam_hoc_from.SelectedValue = y
+                frm.cmbNam_hoc_to.SelectedValue = y + 1
+                frm.btnKhopDanhSach.PerformClick()
+                Dim view = frm.grvDanhSach
+                Assert.Equal({"SN-LOP0>SN-LOP1:Môn sao chép năm"}, Enumerable.Range(0, view.RowCount).Select(Function(i) view.GetRowCellValue(i, "Ten_lop_from") & ">" & view.GetRowCellValue(i, "Ten_lop_to") & ":" & view.GetRowCellValue(i, "Ten_mon_to")))
+                frm.ckAll.Checked = True
+                frm.btnImportKeHoachMon.PerformClick()
+            End Using
+            Dim copied = Connect.SelectTable("SELECT km.Ly_thuyet, c.So_tiet_ly_thuyet, c.ID_kh_tuan FROM PLAN_KeHoachMon km JOIN PLAN_KehoachMonChiTiet c ON c.ID_kh_mon = km.ID_kh_mon WHERE km.ID_lop = " & lops(1) & " AND km.Nam_hoc = N'" & nams(1) & "'").Rows(0)
+            Assert.Equal({"30", "6", CStr(plans(1)(2))}, copied.ItemArray.Select(Function(v) CStr(v)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            For Each n In nams
+                DeleteTermPlan(n)
+            Next
+            For Each f In IO.Directory.GetFiles(Application.StartupPath, "temp*.xls")
+                IO.File.Delete(f)
+            Next
         End Try
     End Sub
 

@@ -260,7 +260,7 @@ Public Class StaffRoomTests
         End Try
     End Sub
 
-    ' The search of the year-plan timetable: in a chosen week, the lecturers who teach and those who are free.
+    ' The search of the year-plan timetable: in a chosen week, the lecturers who teach and those who are free (exported to Excel).
     <Fact>
     Public Sub TimKiem_FindsTheBusyAndTheFreeLecturersOfAWeek()
         Const namHoc As String = "2082-2083"
@@ -270,10 +270,11 @@ Public Class StaffRoomTests
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "')")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TK-CB1', N'TK-CB1', N'Giảng viên bận', 1), (N'TK-CB2', N'TK-CB2', N'Giảng viên rỗi', 1)")
         Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, Ca_hoc) VALUES (" & idKhMon & ", " & plan(1) & ", 2, 1, 3, N'TK-CB1', 0)")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "TK-" & Guid.NewGuid().ToString("N") & ".xlsx")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
-            Using answer = PlanTests.OnModal(seen), frm As New frmTimKiem()
+            Using answer = PlanTests.OnModal(seen, Sub(d) SaveAs(d, file)), frm As New frmTimKiem()
                 frm.Show()
                 frm.cmbNam_hoc.SelectedValue = plan(0)
                 frm.cmbHoc_ky.SelectedIndex = 0
@@ -287,9 +288,14 @@ Public Class StaffRoomTests
                 Dim free = found(frm.optGiao_vien_roi)
                 Assert.Contains("Giảng viên rỗi", free)
                 Assert.DoesNotContain("Giảng viên bận", free)
+                frm.cmdExcel.PerformClick()
             End Using
-            Assert.Empty(seen)
+            Assert.Equal(2, seen.Count)
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Assert.Contains("Giảng viên rỗi", pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text))
+            End Using
         Finally
+            IO.File.Delete(file)
             Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_mon = " & idKhMon)
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb IN (N'TK-CB1', N'TK-CB2')")
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
@@ -330,6 +336,307 @@ Public Class StaffRoomTests
             Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
             Connect.Execute("DELETE FROM dmLoaiPhong WHERE ID_loai_phong = " & idLoai)
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
+    ' A lecturer's subjects on the lecturer list: one ticked in the subject picker is added, then removed from the subject pane.
+    <Fact>
+    Public Sub GiaoVienList_GivesALecturerASubjectAndTakesItBack()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GM-M1', N'Môn của giảng viên')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'GM-CB1', N'GM-CB1', N'Giảng viên có môn', 1)")
+        Dim count = Function() CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'GM-CB1' AND ID_mon = " & idMon))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmGiaoVienList(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmBoMonChonMonHoc Then
+                                                           Dim g = d.Controls.OfType(Of DataGridView)().First()
+                                                           g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Ky_hieu").Value) = "GM-M1").Cells("Chon").Value = True
+                                                           d.Controls.OfType(Of FlowLayoutPanel)().First().Controls.OfType(Of Button)().First(Function(b) b.Text = "Chọn").PerformClick()
+                                                       ElseIf d.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Yes") Then
+                                                           Press(d, "Yes")
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                Dim view = frm.grvDanhSachGiaoVien
+                Dim pick = Sub() view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ma_cb")) = "GM-CB1")
+                pick()
+                frm.btnThemMon.PerformClick()
+                Assert.Equal(1, count())
+                pick()
+                Assert.Equal({"Môn của giảng viên"}, Enumerable.Range(0, frm.grvDanhSachMon.DataRowCount).Select(Function(i) CStr(frm.grvDanhSachMon.GetRowCellValue(i, "Ten_mon"))))
+                frm.grvDanhSachMon.FocusedRowHandle = 0
+                frm.btnXoaMon.PerformClick()
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal(0, count())
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'GM-CB1'")
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'GM-CB1'")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+        End Try
+    End Sub
+
+    ' At a school that signs in through SSO a lecturer added on the list gets his account on the sign-in server first, and
+    ' its id as his own (with his user and department link).
+    <Fact>
+    Public Sub GiaoVienList_AtAnSsoSchool_AddsTheLecturerUnderHisNewSsoAccount()
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn SSO')")
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim url = "http://127.0.0.1:" & CType(l.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        l.Stop()
+        Dim server As New SsoStandIn.SsoServer(url)
+        server.Start()
+        Dim school = mdlCommon.gMa_truong, link = API.SSO.mdlCommonSSO.LinkApiSSO
+        Try
+            Assert.True(Program.SignIn("admin"))
+            API.SSO.mdlCommonSSO.LinkApiSSO = url
+            mdlCommon.dicTruongSSO("SSOTHU") = New API.SSO.mdlCommonSSO.objSSO()
+            mdlCommon.gMa_truong = "SSOTHU"
+            Dim seen As New List(Of String)
+            Using frm As New frmGiaoVienList(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is frmGiaoVien Then Return
+                                                       Dim boxes = d.Controls.OfType(Of TextBox)().ToList()
+                                                       boxes(0).Text = "SSO-CB1"
+                                                       boxes(1).Text = "Giảng viên SSO"
+                                                       CType(d, frmGiaoVien).cmbBoMon.SelectedValue = idBm
+                                                       Press(d, "Lưu")
+                                                   End Sub)
+                frm.Show()
+                frm.btnThemGv.PerformClick()
+            End Using
+            Assert.Equal(2, seen.Count)
+            Dim id = CStr(Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_GiaoVien WHERE Ma_cb = N'SSO-CB1'"))
+            Assert.True(Guid.TryParse(id, Nothing))
+            Assert.Equal("SSO-CB1", Connect.ExecuteScalar("SELECT UserName FROM SYS_NguoiDung WHERE UserID = N'" & id & "'"))
+            Assert.Equal(idBm, CInt(Connect.ExecuteScalar("SELECT ID_bm FROM dmBoMonGiangVien WHERE ID_cb = N'" & id & "'")))
+        Finally
+            mdlCommon.gMa_truong = school
+            mdlCommon.dicTruongSSO.Remove("SSOTHU")
+            API.SSO.mdlCommonSSO.LinkApiSSO = link
+            server.Stop()
+            Connect.Execute("DELETE FROM SYS_NguoiDung WHERE UserName = N'SSO-CB1'")
+            Connect.Execute("DELETE FROM dmBoMonGiangVien WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE Ma_cb = N'SSO-CB1'")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+        End Try
+    End Sub
+
+    ' A room edited through its row's edit button keeps its new number.
+    <Fact>
+    Public Sub PhongHocDanhSach_EditsTheRoomOfTheRow()
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'PS-CS', N'Cơ sở sửa phòng')")
+        Dim idNha = NewId("INSERT INTO dmToaNha (ID_co_so, Ma_nha, Ten_nha) VALUES (" & idCs & ", N'PS-N', N'Nhà sửa')")
+        Dim idTang = NewId("INSERT INTO dmTang (Ma_tang, Ten_tang) VALUES (N'PS-T', N'Tầng sửa')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (ID_co_so, ID_nha, ID_tang, So_phong, Suc_chua) VALUES (" & idCs & ", " & idNha & ", " & idTang & ", N'PS-101', 40)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhongHocDanhSach(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is frmPhongHoc Then Return
+                                                       Dim boxes = d.Controls.OfType(Of TextBox)().ToList()
+                                                       boxes(0).Text = "PS-102"
+                                                       Press(d, "Lưu")
+                                                   End Sub)
+                frm.Show()
+                Dim tree = frm.TrvPhongHoc.trvPhong
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().SelectMany(Function(c) c.Nodes.Cast(Of TreeNode)()).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).
+                    Single(Function(t) CStr(t.Tag) = idCs & "#" & idNha & "#" & idTang)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = 0
+                view.FocusedColumn = frm.colSua
+                view.ShowEditor()
+                view.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+                Assert.Equal("PS-102", view.GetRowCellValue(0, "So_phong"))
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal("PS-102", Connect.ExecuteScalar("SELECT So_phong FROM dmPhongHoc WHERE ID_phong = " & idPhong))
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_co_so = " & idCs)
+            Connect.Execute("DELETE FROM dmTang WHERE ID_TANG = " & idTang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & idNha)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+        End Try
+    End Sub
+
+    ' Mono's save dialog: the file name typed into its name box, then Save.
+    Private Shared Sub SaveAs(f As Form, file As String)
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+        Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then Return
+        box.Text = file
+        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+    End Sub
+
+    ' A lecturer's total periods of the year, from the timetable (placed sessions) or from the subject plans,
+    ' listed and exported to Excel.
+    <Fact>
+    Public Sub ThongKeGioGiang_ListsALecturersPeriodsFromTheTimetableOrThePlans_AndExportsThem()
+        Const namHoc As String = "2066-2067"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn thống kê')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'TKG-CB1', N'TKG-CB1', N'Giảng viên thống kê', " & idBm & ", 1)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'TKG-LOP1', 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKG-M1', N'Môn thống kê')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 15, N'TKG-CB1')")
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, Ca_hoc) VALUES (" & idKhMon & ", " & plan(1) & ", 2, 1, 3, N'TKG-CB1', 0), (" & idKhMon & ", " & plan(2) & ", 2, 1, 3, N'TKG-CB1', 0)")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "TKG-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen, Sub(d) SaveAs(d, file)), frm As New frmThongKeGioGiang()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = plan(0)
+                frm.cmbID_bm.SelectedValue = idBm
+                Dim periods = Function(opt As RadioButton)
+                                  opt.Checked = True
+                                  frm.cmdThongKe.PerformClick()
+                                  Return CType(frm.grdViewKetQua.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Ho_ten")) & ":" & CInt(r("Tongso_tiet"))).ToList()
+                              End Function
+                Assert.Equal({"Giảng viên thống kê:45"}, periods(frm.optKe_hoach))
+                Assert.Equal({"Giảng viên thống kê:6"}, periods(frm.optTKB))
+                frm.cmdExcel.PerformClick()
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim texts = pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text).ToList()
+                Assert.Contains("Giảng viên thống kê", texts)
+                Assert.Contains("6", texts)
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'TKG-CB1'")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' The user's column settings of the room list: a column hidden and renamed in the settings dialog is hidden for him.
+    <Fact>
+    Public Sub PhongHocDanhSach_HidesAndRenamesAColumnThroughTheUsersSettings()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhongHocDanhSach(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is frmThietLapThongTinFieldName Then Return
+                                                       Dim v = CType(d, frmThietLapThongTinFieldName).grvDanhSach
+                                                       Dim h = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "FieldName")) = "Suc_chua")
+                                                       v.SetRowCellValue(h, "Caption", "Sức chứa tối đa")
+                                                       v.SetRowCellValue(h, "isActive", False)
+                                                       CType(d, frmThietLapThongTinFieldName).btnLuu.PerformClick()
+                                                   End Sub)
+                frm.Show()
+                frm.btnCaiDatTruongSuDung.PerformClick()
+                Dim col = frm.grvDanhSach.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Single(Function(c) c.FieldName = "Suc_chua")
+                Assert.Equal({"Sức chứa tối đa", "False"}, {col.Caption, col.Visible.ToString()})
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.False(CBool(Connect.ExecuteScalar("SELECT isActive FROM dmPhongHocFieldName WHERE FieldName = N'Suc_chua' AND UserID = N'" & mdlCommon.gobjUser.UserID & "'")))
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHocFieldName WHERE UserID = N'" & mdlCommon.gobjUser.UserID & "'")
+        End Try
+    End Sub
+
+    ' Times a room is kept for its department: marked on the day-period grid of the scope dialog, for the focused room and
+    ' then for the ticked rooms, each kept as the room's next range with its (day, period) list.
+    <Fact>
+    Public Sub PhongHocDanhSach_KeepsTheRoomsMarkedTimesForItsDepartment()
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'PB-CS', N'Cơ sở phòng ban')")
+        Dim idNha = NewId("INSERT INTO dmToaNha (ID_co_so, Ma_nha, Ten_nha) VALUES (" & idCs & ", N'PB-N', N'Nhà phòng ban')")
+        Dim idTang = NewId("INSERT INTO dmTang (Ma_tang, Ten_tang) VALUES (N'PB-T', N'Tầng phòng ban')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (ID_co_so, ID_nha, ID_tang, So_phong, Suc_chua) VALUES (" & idCs & ", " & idNha & ", " & idTang & ", N'PB-101', 40)")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (0, N'Sáng')")
+        Dim idGio = NewId("INSERT INTO dmGioHoc (Ca, Tiet, Gio_bat_dau, Gio_ket_thuc) VALUES (0, 0, N'07:00', N'07:50')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), day = 1
+            Using frm As New frmPhongHocDanhSach(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is lorlaVia_XacDinhPhamVi Then Return
+                                                       Dim v = CType(d, lorlaVia_XacDinhPhamVi).grvDanhSach
+                                                       v.ClearSelection()
+                                                       v.SelectCell(0, v.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().First(Function(c) c.FieldName = "T." & day))
+                                                       GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(CType(d, lorlaVia_XacDinhPhamVi).grcDanhSach.Controls.OfType(Of DataGridView)().First(), {New KeyEventArgs(Keys.Enter)})
+                                                       CType(d, lorlaVia_XacDinhPhamVi).btnDuyet.PerformClick()
+                                                   End Sub)
+                frm.Show()
+                Dim tree = frm.TrvPhongHoc.trvPhong
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().SelectMany(Function(c) c.Nodes.Cast(Of TreeNode)()).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).
+                    Single(Function(t) CStr(t.Tag) = idCs & "#" & idNha & "#" & idTang)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = 0
+                view.FocusedColumn = frm.colDangKyPhongBan
+                view.ShowEditor()
+                Dim edit = CType(view.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+                edit.PerformButtonClick(edit.Properties.Buttons(0))
+                day = 3
+                view.SetRowCellValue(0, "Chon", True)
+                frm.btnDatLichKhoaPhong.PerformClick()
+            End Using
+            Assert.Equal(4, seen.Count)
+            Dim kept = Connect.SelectTable("SELECT TT, Json FROM ML_ThamSoPhongBans WHERE ID_phong = " & idPhong & " ORDER BY TT").Rows.Cast(Of DataRow)().
+                Select(Function(r) CInt(r(0)) & ":" & String.Join(",", Newtonsoft.Json.Linq.JArray.Parse(CStr(r(1))).Select(Function(x) CStr(x("Thu")) & "." & CStr(x("Tiet"))))).ToList()
+            Assert.Equal({"1:1.0", "2:3.0"}, kept)
+        Finally
+            Connect.Execute("DELETE FROM ML_ThamSoPhongBans WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmGioHoc WHERE ID = " & idGio)
+            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca = 0")
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmTang WHERE ID_TANG = " & idTang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & idNha)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
+        End Try
+    End Sub
+
+    ' The subjects a room is kept for: one dragged from the catalogue into the room's list is saved for the room.
+    <Fact>
+    Public Sub PhongHocDanhSach_KeepsTheRoomForTheSubjectsDraggedIntoItsList()
+        Dim idCs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'PM-CS', N'Cơ sở phòng môn')")
+        Dim idNha = NewId("INSERT INTO dmToaNha (ID_co_so, Ma_nha, Ten_nha) VALUES (" & idCs & ", N'PM-N', N'Nhà phòng môn')")
+        Dim idTang = NewId("INSERT INTO dmTang (Ma_tang, Ten_tang) VALUES (N'PM-T', N'Tầng phòng môn')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (ID_co_so, ID_nha, ID_tang, So_phong, Suc_chua) VALUES (" & idCs & ", " & idNha & ", " & idTang & ", N'PM-101', 40)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'PM-M1', N'Môn của phòng')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmPhongHocDanhSach(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim pick = TryCast(d, lorlaVia_ChonMonHocs)
+                                                       If pick Is Nothing Then Return
+                                                       Dim v = pick.grvDanhSachMon
+                                                       v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Ky_hieu")) = "PM-M1")
+                                                       GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pick.grcDanhSach,
+                                                           {New DragEventArgs(New DataObject(v.GetFocusedDataRow()), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+                                                       pick.btnDuyet.PerformClick()
+                                                   End Sub)
+                frm.Show()
+                Dim tree = frm.TrvPhongHoc.trvPhong
+                tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().SelectMany(Function(c) c.Nodes.Cast(Of TreeNode)()).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).
+                    Single(Function(t) CStr(t.Tag) = idCs & "#" & idNha & "#" & idTang)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = 0
+                view.FocusedColumn = frm.colPhamViMon
+                view.ShowEditor()
+                Dim edit = CType(view.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+                edit.PerformButtonClick(edit.Properties.Buttons(0))
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal(idMon, CInt(Connect.ExecuteScalar("SELECT ID_mon FROM ML_ThamSoPhongHocMonHoc WHERE ID_phong = " & idPhong)))
+        Finally
+            Connect.Execute("DELETE FROM ML_ThamSoPhongHocMonHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmTang WHERE ID_TANG = " & idTang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & idNha)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCs)
         End Try
     End Sub
 End Class

@@ -7,7 +7,8 @@ Namespace ESS.Bussines
         ' (kind, owner index, day, period) -> note, written to PLAN_SuKienKhac* by SaveNotes.
         Private ReadOnly mNotes As New Dictionary(Of Tuple(Of Char, Integer, Integer, Integer), String)
 
-        Private Const PlanWeek As String = "SELECT km.ID_kh_mon, km.ID_lop, l.Ten_lop, km.ID_mon, m.Ten_mon, km.ID_lop_ghep, km.So_top, c.So_tiet_ly_thuyet, c.So_tiet_thuc_hanh, c.So_tiet " &
+        Private Const PlanWeek As String = "SELECT km.ID_kh_mon, km.ID_lop, l.Ten_lop, km.ID_mon, m.Ten_mon, ISNULL(km.ID_lop_ghep, 0) AS ID_lop_ghep, km.So_top, c.So_tiet_ly_thuyet, c.So_tiet_thuc_hanh, c.So_tiet, " &
+            "ISNULL(km.ID_phong_hoc, 0) AS ID_phong, ISNULL(km.ID_cb, '') AS ID_cb, 0 AS Ca_hoc " &
             "FROM PLAN_KehoachMonChiTiet c JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = c.ID_kh_mon JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon WHERE c.ID_kh_tuan = @t "
 
         ' Classes with planned periods in the week.
@@ -53,7 +54,7 @@ Namespace ESS.Bussines
         End Function
 
         Private Shared Function TuanCu(ID_kh_tuan As Integer, ID_mon As Integer, ID_lop As Integer, Loai_tiet As Integer) As DataTable
-            Return Q("SELECT sk.*, km.ID_lop, km.ID_mon, km.ID_lop_ghep FROM PLAN_Sukiens sk JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon WHERE sk.ID_kh_tuan = @t AND km.ID_mon = @m AND km.ID_lop = @l " &
+            Return Q("SELECT km.ID_lop, km.ID_mon, sk.*, km.ID_lop_ghep FROM PLAN_Sukiens sk JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon WHERE sk.ID_kh_tuan = @t AND km.ID_mon = @m AND km.ID_lop = @l " &
                      "AND ISNULL(sk.Loai_tiet,0) = @lt ORDER BY sk.Thu, sk.Tiet", P("@t", ID_kh_tuan), P("@m", ID_mon), P("@l", ID_lop), P("@lt", Loai_tiet))
         End Function
 
@@ -198,7 +199,7 @@ Namespace ESS.Bussines
               P("@m", sk.ID_kh_tuan), P("@l", ID_lop), P("@thu", CInt(sk.Thu)), P("@tiet", sk.Tiet), P("@st", sk.So_tiet), P("@mt", sk.Mo_ta), P("@ht", sk.Hinh_thuc))
         End Sub
 
-        Private Const ThiSql As String = "SELECT t.ID_kh_mon, t.ID_lop, l.Ten_lop, m.ID_mon, m.Ky_hieu, m.Ten_mon, m.ID_bm, bm.Bo_mon, t.Ngay_thi, t.Cap_tiet_thi, t.Thoi_gian_thi, t.So_tiet_thi, t.Lan_thi, t.Mo_ta " &
+        Private Const ThiSql As String = "SELECT l.Ten_lop, m.Ky_hieu, m.Ten_mon, bm.Bo_mon, t.Ngay_thi, t.Cap_tiet_thi, t.Thoi_gian_thi, t.So_tiet_thi, t.Lan_thi, t.Mo_ta " &
             "FROM PLAN_KeHoachMonChiTiet_Thi t JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = t.ID_kh_mon JOIN STU_Lop l ON l.ID_lop = t.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon " &
             "LEFT JOIN dmBoMon bm ON bm.ID_bm = m.ID_bm WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh "
 

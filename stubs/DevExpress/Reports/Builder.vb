@@ -123,6 +123,10 @@ Namespace DevExpress.XtraReports.UI
             For g = headers.Count - 1 To 0 Step -1
                 PlaceGroupFooter(footers, headers(g).Level, run, sink)
             Next
+            ' a group footer with no group header of its level prints once, after the last row
+            For Each f In footers.Where(Function(x) Not headers.Any(Function(h) h.Level = x.Level))
+                PlaceGroupFooter(footers, f.Level, run, sink)
+            Next
             PlaceBand(rep.Bands.OfType(Of ReportFooterBand)().FirstOrDefault(), run, sink)
         End Sub
 
@@ -181,6 +185,10 @@ Namespace DevExpress.XtraReports.UI
 
         ''' <summary>Sets bound properties and expression results of a control for the current row.</summary>
         Private Sub ApplyBindings(c As XRControl, run As ReportRun)
+            ' A record-number summary counts rows, so it needs no bound field.
+            If c.DataBindings.Count = 0 AndAlso c.Summary IsNot Nothing AndAlso c.Summary.Func = SummaryFunc.RecordNumber AndAlso c.Summary.Running <> SummaryRunning.None Then
+                SetProp(c, "Text", New RunContext(run, run.CurrentRow, c.Summary.Running).Aggregate("recordnumber", Nothing), c.Summary.FormatString)
+            End If
             For Each b In c.DataBindings
                 Dim v As Object
                 Dim s = c.Summary
