@@ -26,7 +26,7 @@ Public Class ExamScheduleReportTests
         d("dmChuyenNganh") = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành XLT', 0)")
         d("dmHinhThucThi") = NewId("INSERT INTO dmHinhThucThi (Ky_hieu, Ten_hinh_thuc, So_phut_thi) VALUES (N'TLX', N'Tự luận XLT', 90)")
         d("dmPhongHoc") = NewId("INSERT INTO dmPhongHoc (So_phong, ID_co_so, ID_loai_phong, ID_hinh_thuc, Suc_chua, Suc_chua_thi) VALUES (N'XLT-101', " & d("dmCoSoDaoTao") & ", " & d("dmLoaiPhong") & ", " & d("dmHinhThucThi") & ", 40, 40)")
-        d("HR_DM_DONVIQUANLY") = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ma_dv, Ten_dv) VALUES (N'XLTDV', N'Đơn vị XLT')")
+        d("HR_DM_DONVIQUANLY") = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ma_dv, Ten_dv, STU_Khoa_ID, ID_dv_cha) VALUES (N'XLTDV', N'Đơn vị XLT', " & d("dmKhoa") & ", 1)")
         For Each gv In {"XLTGV1|Giám Thị Một", "XLTGV2|Giám Thị Hai"}
             Dim p = gv.Split("|"c)
             Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_dv, ID_bm, Active) VALUES (N'" & p(0) & "', N'" & p(0) & "', N'" & p(1) & "', " & d("HR_DM_DONVIQUANLY") & ", " & d("dmBoMon") & ", 1)")
@@ -72,10 +72,12 @@ Public Class ExamScheduleReportTests
         Next
     End Sub
 
-    ''' <summary>Opens the schedule on a new round (its room a computer room when thucHanh is 1), runs the body, removes the round.</summary>
-    Private Shared Sub WithSchedule(body As Action(Of lorlaVia_XepLichThiTheoDot, Dictionary(Of String, Integer)), Optional thucHanh As Integer = 0)
+    ''' <summary>Opens the schedule at the school (when given) on a new round (its room a computer room when thucHanh is 1), runs the body, removes the round.</summary>
+    Private Shared Sub WithSchedule(school As String, body As Action(Of lorlaVia_XepLichThiTheoDot, Dictionary(Of String, Integer)), Optional thucHanh As Integer = 0)
         Dim d = NewRound(thucHanh)
+        Dim keep = mdlCommon.gMa_truong
         Try
+            If school <> "" Then mdlCommon.gMa_truong = school
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_XepLichThiTheoDot()
                 frm.Show()
@@ -85,12 +87,14 @@ Public Class ExamScheduleReportTests
                 body(frm, d)
             End Using
         Finally
+            mdlCommon.gMa_truong = keep
             DeleteRound(d)
         End Try
     End Sub
 
     ''' <summary>Presses a print item, answering its option dialog (act, then its button); returns the texts of the preview it shows.</summary>
     Private Shared Function Press(item As DevExpress.XtraBars.BarItem, Optional button As String = "In", Optional act As Action(Of Form) = Nothing) As List(Of String)
+        Assert.NotEqual(DevExpress.XtraBars.BarItemVisibility.Never, item.Visibility)
         Using m As New ModalForms(act, button)
             item.PerformClick()
             Assert.DoesNotContain(m.Seen, Function(s) s.StartsWith("Thông báo"))
@@ -103,7 +107,7 @@ Public Class ExamScheduleReportTests
 
     <Fact>
     Public Sub InDanhSachLichThiGiaoVien_ListsTheRoomsWithTheirFirstSupervisorAndRowNumber()
-        WithSchedule(Sub(frm, d)
+        WithSchedule("", Sub(frm, d)
                          Dim t = Press(frm.btnInDanhSachLichThiGiaoVien)
                          Assert.Equal({"1", "XLT01", "Môn lịch thi", "47", "XLT-LOP", "XLTCS", "1", "4", "16", "18/12/" & Year, "07:00", "XLT-101", "Giám Thị Một"}, t.SkipWhile(Function(x) x <> "Đợt XLT").Skip(1).Take(13))
                      End Sub)
@@ -111,12 +115,12 @@ Public Class ExamScheduleReportTests
 
     <Fact>
     Public Sub InDanhSachLichPhanCongGiaoVien_ListsTheRoomsWithBothSupervisorsAndMinutes()
-        WithSchedule(Sub(frm, d) Assert.Equal({"90", "XLT01", "Môn lịch thi -Mã đề 1", "Tự luận XLT", "P 1", "1", "Giám Thị Một", "Giám Thị Hai"}, Press(frm.btnInDanhSachLichPhanCongGiaoVien).SkipWhile(Function(x) x <> "07:00 - 08:30").Skip(1).Take(8)))
+        WithSchedule("", Sub(frm, d) Assert.Equal({"90", "XLT01", "Môn lịch thi -Mã đề 1", "Tự luận XLT", "P 1", "1", "Giám Thị Một", "Giám Thị Hai"}, Press(frm.btnInDanhSachLichPhanCongGiaoVien).SkipWhile(Function(x) x <> "07:00 - 08:30").Skip(1).Take(8)))
     End Sub
 
     <Fact>
     Public Sub DanhSachPhanCongCanBoCoiThi_PrintsADayOfTheCampus()
-        WithSchedule(Sub(frm, d)
+        WithSchedule("", Sub(frm, d)
                          Dim t = Press(frm.btnDanhSachPhanCongCanBoCoiThi)
                          Assert.Contains("ĐỊA ĐIỂM THI CƠ SỞ XLT", t)
                          Assert.Contains("Giám Thị Hai", t)
@@ -125,7 +129,7 @@ Public Class ExamScheduleReportTests
 
     <Fact>
     Public Sub InLichThiTheoLopTinChi_ListsTheRoomsCreditClass()
-        WithSchedule(Sub(frm, d)
+        WithSchedule("BELTAREX", Sub(frm, d)
                          Dim t = Press(frm.btnInLichThiTheoLopTinChi)
                          Assert.Contains("KẾT THÚC HỌC PHẦN HỌC KỲ 1 NĂM HỌC " & NamHoc & " (KHÓA TS NĂM 47)", t)
                          Assert.Contains("XLT-LHP", t)
@@ -134,7 +138,7 @@ Public Class ExamScheduleReportTests
 
     <Fact>
     Public Sub BienBanXacNhanCoiThi_PrintsARowPerSupervisor_NotTheDayKey()
-        WithSchedule(Sub(frm, d)
+        WithSchedule("PRITELIX", Sub(frm, d)
                          Dim t = Press(frm.btnBienBanXacNhanCoiThi)
                          Assert.Contains("Giám Thị Một", t)
                          Assert.Contains("Giám Thị Hai", t)
@@ -144,12 +148,12 @@ Public Class ExamScheduleReportTests
 
     <Fact>
     Public Sub InLichThiTheoTuan_PrintsTheWeek()
-        WithSchedule(Sub(frm, d) Assert.Contains("Tuần 16 (15 - 21/12/" & Year & ")", Press(frm.btnInLichThiTheoTuan)))
+        WithSchedule("", Sub(frm, d) Assert.Contains("Tuần 16 (15 - 21/12/" & Year & ")", Press(frm.btnInLichThiTheoTuan)))
     End Sub
 
     <Fact>
     Public Sub InBangPhanCongCanBoCoiThi_PrintsTheSessionsSupervisors_NotItsKey()
-        WithSchedule(Sub(frm, d)
+        WithSchedule("VELVORIA", Sub(frm, d)
                          Dim t = Press(frm.btnInBangPhanCongCanBoCoiThi)
                          Assert.Contains("Giám Thị Hai", t)
                          Assert.DoesNotContain("12-18-" & Year & "-1", t)
@@ -158,12 +162,12 @@ Public Class ExamScheduleReportTests
 
     <Fact>
     Public Sub TongHopSoLuongCanBoCoiThiTheoGio_CountsEachSupervisorsSessions()
-        WithSchedule(Sub(frm, d) Assert.Equal({"XLTGV1", "Giám Thị Một", "Đơn vị XLT", "1"}, Press(frm.btnTongHopSoLuongCanBoCoiThiTheoGio).SkipWhile(Function(x) x <> "XLTGV1").Take(4)))
+        WithSchedule("", Sub(frm, d) Assert.Equal({"XLTGV1", "Giám Thị Một", "Đơn vị XLT", "1"}, Press(frm.btnTongHopSoLuongCanBoCoiThiTheoGio).SkipWhile(Function(x) x <> "XLTGV1").Take(4)))
     End Sub
 
     <Fact>
     Public Sub TongHopSoLuongDuThiTheoKhoa_CountsTheFacultysCandidates()
-        WithSchedule(Sub(frm, d)
+        WithSchedule("", Sub(frm, d)
                          Dim t = Press(frm.btnTongHopSoLuongDuThiTheoKhoa)
                          Assert.Contains("Khoa XLT", t)
                          Assert.Equal("1", t.SkipWhile(Function(x) x <> "Số SV dự thi thực tế").ElementAt(1))
@@ -172,27 +176,27 @@ Public Class ExamScheduleReportTests
 
     <Fact>
     Public Sub BienBanGiamSatLamDePhongMay_PrintsTheComputerRoom()
-        WithSchedule(Sub(frm, d) Assert.Contains("XLT-101", Press(frm.btnBienBanGiamSatLamDePhongMay)), 1)
+        WithSchedule("VELVORIA", Sub(frm, d) Assert.Contains("XLT-101", Press(frm.btnBienBanGiamSatLamDePhongMay)), 1)
     End Sub
 
     <Fact>
     Public Sub BienBanCoiThiPhongMay_PrintsTheComputerRoomsSupervisors()
-        WithSchedule(Sub(frm, d) Assert.Contains("Giám Thị Một", Press(frm.btnBienBanCoiThiPhongMay)), 1)
+        WithSchedule("VELVORIA", Sub(frm, d) Assert.Contains("Giám Thị Một", Press(frm.btnBienBanCoiThiPhongMay)), 1)
     End Sub
 
     <Fact>
     Public Sub LichThiPhongMay_PrintsTheComputerRoomsSubject()
-        WithSchedule(Sub(frm, d) Assert.Contains("Môn lịch thi", Press(frm.btnLichThiPhongMay)), 1)
+        WithSchedule("VELVORIA", Sub(frm, d) Assert.Contains("Môn lịch thi", Press(frm.btnLichThiPhongMay)), 1)
     End Sub
 
     <Fact>
     Public Sub InDanhSachLichChuanDauRa_PrintsTheRoundsSubject()
-        WithSchedule(Sub(frm, d) Assert.Contains("01 Môn lịch thi - Mã đề 1", Press(frm.btnInDanhSachLichChuanDauRa)))
+        WithSchedule("PELRINO", Sub(frm, d) Assert.Contains("01 Môn lịch thi - Mã đề 1", Press(frm.btnInDanhSachLichChuanDauRa)))
     End Sub
 
     <Fact>
     Public Sub TongHopLichThiKetThuc_CountsTheCandidatesOfTheSubject()
-        WithSchedule(Sub(frm, d)
+        WithSchedule("PRITELIX", Sub(frm, d)
                          Dim t = Press(frm.btnTongHopLichThiKetThuc)
                          Assert.Contains("Môn lịch thi", t)
                          Assert.Contains("XLT-LOP", t)
@@ -201,12 +205,12 @@ Public Class ExamScheduleReportTests
 
     <Fact>
     Public Sub TongHopSoLuongCoiThiCBCT_CountsTheDaysRoomsAndSupervisors()
-        WithSchedule(Sub(frm, d) Assert.Equal({"1", "1", "1"}, Press(frm.btnTongHopSoLuongCoiThiCBCT).SkipWhile(Function(x) Not x.EndsWith("/" & Year)).Skip(1).Take(3)))
+        WithSchedule("", Sub(frm, d) Assert.Equal({"1", "1", "1"}, Press(frm.btnTongHopSoLuongCoiThiCBCT).SkipWhile(Function(x) Not x.EndsWith("/" & Year)).Skip(1).Take(3)))
     End Sub
 
     <Fact>
     Public Sub BRARATOR_InLichKiemTraKetThucDuKien_PrintsTheSupervisors()
-        WithSchedule(Sub(frm, d)
+        WithSchedule("ALTAREN", Sub(frm, d)
                          Dim t = Press(frm.btnBRARATOR_InLichKiemTraKetThucDuKien)
                          Assert.Contains("Giám Thị Một", t)
                          Assert.Contains("Giám Thị Hai", t)
@@ -215,7 +219,7 @@ Public Class ExamScheduleReportTests
 
     <Fact>
     Public Sub VELVORIA_TongHopGioCoiThiChiTiet_PrintsTheChosenRoundsRooms()
-        WithSchedule(Sub(frm, d)
+        WithSchedule("VELVORIA", Sub(frm, d)
                          Dim t = Press(frm.btnVELVORIA_TongHopGioCoiThiChiTiet, "Xác nhận", Sub(f)
                                                                                               Dim o = CType(f, frmTuyChonDotThi)
                                                                                               o.luHocKy.EditValue = 1
@@ -229,15 +233,54 @@ Public Class ExamScheduleReportTests
 
     <Fact>
     Public Sub VELVORIA_DanhSachCanBoCoiThiDuKien_PrintsTheDaysSupervisors()
-        WithSchedule(Sub(frm, d) Assert.Contains("Giám Thị Một", Press(frm.btnVELVORIA_DanhSachCanBoCoiThiDuKien)))
+        WithSchedule("VELVORIA", Sub(frm, d) Assert.Contains("Giám Thị Một", Press(frm.btnVELVORIA_DanhSachCanBoCoiThiDuKien)))
     End Sub
 
     <Fact>
     Public Sub VELVORIA_InDanhSachThiLai_ListsTheRoomsCandidates_NotTheRoomKey()
-        WithSchedule(Sub(frm, d)
+        WithSchedule("VELVORIA", Sub(frm, d)
                          Dim t = Press(frm.btnVELVORIA_InDanhSachThiLai)
                          Assert.Equal({"XLT1", "Phạm Thí", "Sinh", "XLT-LOP"}, t.SkipWhile(Function(x) x <> "XLT1").Take(4))
                          Assert.DoesNotContain(t, Function(x) Guid.TryParse(x, Nothing))
                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InLichThiTheoLopTinChi_PELRINO_NamesTheSubjectForARoomOfThreeCreditClasses()
+        WithSchedule("PELRINO", Sub(frm, d)
+                                    Dim lops = {"XLT-LHP2", "XLT-LHP3"}.Select(Function(t) NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & d("PLAN_MonTinChi_TC") & ", N'" & t & "', 0)")).ToArray()
+                                    Try
+                                        For Each l In lops
+                                            Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (N'XLT1', " & l & ")")
+                                            Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, So_tin_chi, ID_lop_tc, ID_hinh_thuc) VALUES (" & d("TCT_DotThi") & ", " & d("dmMonHoc") & ", 1, 0, 3, " & l & ", " & d("dmHinhThucThi") & ")")
+                                        Next
+                                        Dim t = Press(frm.btnInLichThiTheoLopTinChi_PELRINO)
+                                        Assert.Equal({"Môn lịch thi", "3", "Tự luận XLT", "90", "1"}, t.SkipWhile(Function(x) x <> "Ca 1(07:00-08:30)").Skip(1).Take(5))
+                                    Finally
+                                        Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc IN (" & String.Join(", ", lops) & ")")
+                                    End Try
+                                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TongHopGioCoiThi_SavesEachUnitsSupervisorMinutesToAWorkbook()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "xlt-gio-coi-thi.xlsx")
+        IO.File.Delete(file)
+        WithSchedule("VELVORIA", Sub(frm, d)
+                         Using m As New ModalForms(Sub(f)
+                                                       If f.Text <> "Save As" Then Return
+                                                       Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)()))
+                                                       all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                                       all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                                                   End Sub)
+                             frm.btnTongHopGioCoiThi.PerformClick()
+                         End Using
+                         Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                             Dim ws = pkg.Workbook.Worksheets.First()
+                             Assert.Equal("Đơn vị XLT", ws.Name)
+                             Assert.Contains("Giám Thị Một", ws.Cells.Select(Function(c) c.Text))
+                         End Using
+                     End Sub)
+        IO.File.Delete(file)
     End Sub
 End Class
