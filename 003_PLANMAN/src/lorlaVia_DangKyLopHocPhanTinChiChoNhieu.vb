@@ -1159,6 +1159,8 @@ Public Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
                 ' Takes Ky_dang_ky from the combo's SelectedValue and keeps it in the form-level
                 ' field used by the registration checks.
                 Ky_dang_ky = EssToolBarTC1.cmbKy_dang_ky.ComboBox.SelectedValue
+                Hoc_ky = EssToolBarTC1.Hoc_ky
+                Nam_hoc = EssToolBarTC1.Nam_hoc
                 If Ky_dang_ky > 0 AndAlso grvDanhSach.GetFocusedDataRow IsNot Nothing Then
                     Dim dvSV As DataView = grvDanhSach.DataSource
                     If dvSV.Count = 0 Then Exit Sub

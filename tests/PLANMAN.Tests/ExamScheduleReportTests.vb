@@ -3,7 +3,8 @@ Imports ESSConnect
 Imports PLANMAN
 
 ' The reports the exam schedule by round (lorlaVia_XepLichThiTheoDot) prints: each print bar item shows its
-' report with the room, subject, supervisors and candidate of a round made here.
+' report with the room, subject, supervisors and candidate of a round made here; and the registration reports of
+' the many-students registration, the registration statistics by class and the retake summary.
 <Collection("Program")>
 Public Class ExamScheduleReportTests
     Private Shared ReadOnly Year As Integer = Date.Now.Year + 4
@@ -267,12 +268,7 @@ Public Class ExamScheduleReportTests
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "xlt-gio-coi-thi.xlsx")
         IO.File.Delete(file)
         WithSchedule("VELVORIA", Sub(frm, d)
-                         Using m As New ModalForms(Sub(f)
-                                                       If f.Text <> "Save As" Then Return
-                                                       Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)()))
-                                                       all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                                       all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
-                                                   End Sub)
+                         Using m As New ModalForms(Sub(f) SaveAs(file, f))
                              frm.btnTongHopGioCoiThi.PerformClick()
                          End Using
                          Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
@@ -282,5 +278,135 @@ Public Class ExamScheduleReportTests
                          End Using
                      End Sub)
         IO.File.Delete(file)
+    End Sub
+
+    ''' <summary>Types the path into a save dialog and saves.</summary>
+    Private Shared Sub SaveAs(file As String, f As Form)
+        If f.Text <> "Save As" Then Return
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)()))
+        all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+        all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+    End Sub
+
+    ''' <summary>A class XR-LOP with students XR1 (registered and approved) and XR2 (registered) in credit class XR-L1
+    ''' of subject XR-M, planned for the class in term 1 of namHoc; XR1 also asks to retake it.</summary>
+    Private Shared Function NewRegistrations(namHoc As String) As Dictionary(Of String, Integer)
+        Dim k As New Dictionary(Of String, Integer)
+        k("dmHe") = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'XR-Hệ')")
+        k("dmKhoa") = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'XR-Khoa')")
+        k("dmChuyenNganh") = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'XR-CN', 0)")
+        k("STU_Lop") = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'XR-LOP', " & k("dmHe") & ", " & k("dmKhoa") & ", " & k("dmChuyenNganh") & ", 0, 46, 0)")
+        k("PLAN_KeHoachNam") = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        k("PLAN_HocKyDangKy_TC") = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '" & namHoc.Substring(0, 4) & "-08-01', '" & namHoc.Substring(0, 4) & "-08-20')")
+        k("dmMonHoc") = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'XR-M', N'Môn đăng ký XR', 3)")
+        k("PLAN_MonTinChi_TC") = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & k("dmMonHoc") & ", " & k("PLAN_HocKyDangKy_TC") & ", 3)")
+        k("PLAN_LopTinChi_TC") = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop, ID_lop_lt) VALUES (" & k("PLAN_MonTinChi_TC") & ", N'XR-L1', 0, 0)")
+        k("PLAN_KeHoachMon") = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, So_hoc_trinh) VALUES (" & k("STU_Lop") & ", " & k("dmMonHoc") & ", 1, N'" & namHoc & "', 3)")
+        For Each sv In {"1|Lê Đã Duyệt|1", "2|Võ Chưa Duyệt|0"}
+            Dim p = sv.Split("|"c)
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'XR" & p(0) & "', N'XR" & p(0) & "', N'" & p(1) & "')")
+            Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai, ID_dt_sv) VALUES (N'XR" & p(0) & "', " & k("STU_Lop") & ", 0, 0)")
+            Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Duyet) VALUES (N'XR" & p(0) & "', " & k("PLAN_LopTinChi_TC") & ", 0, " & p(2) & ")")
+        Next
+        Connect.Execute("INSERT INTO STU_HocLaiCaiThien (ID_sv, ID_mon, Ky_dang_ky, IsHocLai) VALUES (N'XR1', " & k("dmMonHoc") & ", " & k("PLAN_HocKyDangKy_TC") & ", 1)")
+        Return k
+    End Function
+
+    Private Shared Sub DeleteRegistrations(k As Dictionary(Of String, Integer))
+        For Each t In {"STU_HocLaiCaiThien", "STU_DanhSachLopTinChi", "STU_DanhSach", "STU_HoSoSinhVien"}
+            Connect.Execute("DELETE FROM " & t & " WHERE ID_sv IN (N'XR1', N'XR2')")
+        Next
+        For Each t In {"PLAN_KeHoachMon|ID_kh_mon", "PLAN_LopTinChi_TC|ID_lop_tc", "PLAN_MonTinChi_TC|ID_mon_tc", "dmMonHoc|ID_mon", "PLAN_HocKyDangKy_TC|Ky_dang_ky", "PLAN_KeHoachNam|ID_kh", "STU_Lop|ID_lop", "dmChuyenNganh|ID_chuyen_nganh", "dmKhoa|ID_khoa", "dmHe|ID_he"}
+            Dim p = t.Split("|"c)
+            Connect.Execute("DELETE FROM " & p(0) & " WHERE " & p(1) & " = " & k(p(0)))
+        Next
+    End Sub
+
+    ''' <summary>The class's registration results from the many-students registration screen (opened on the newest period): the subject's column ticks the registered students, or only the approved ones.</summary>
+    Private Shared Sub ChoNhieuResult(approved As Boolean)
+        Dim k = NewRegistrations("2099-2100")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DangKyLopHocPhanTinChiChoNhieu()
+                frm.Show()
+                frm.TreeViewLop1.txtTimKiem.Text = "XR-LOP"
+                frm.TreeViewLop1.btnSearch.PerformClick()
+                frm.grvDanhSach.SelectRow(0)
+                Dim t = Press(If(approved, frm.btnKetQuaDuyetDangKyMonHoc, frm.btnKetQuaDangKyMonHocLopHanhChinh))
+                Assert.Contains("HỌC KỲ 1 -  NĂM HỌC 2099-2100", t)
+                Assert.Contains("Môn đăng ký XR", t)
+                Assert.Equal({"XR1", "Lê Đã", "Duyệt", "", "x", "", "3"}, t.SkipWhile(Function(x) x <> "XR1").Take(7))
+                Assert.Equal(If(approved, "", "x"), t.SkipWhile(Function(x) x <> "XR2").ElementAt(4))
+            End Using
+        Finally
+            DeleteRegistrations(k)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChoNhieu_KetQuaDangKyMonHoc_TicksTheClasssRegisteredStudents()
+        ChoNhieuResult(False)
+    End Sub
+
+    <Fact>
+    Public Sub ChoNhieu_KetQuaDuyetDangKyMonHoc_TicksOnlyTheApprovedStudents()
+        ChoNhieuResult(True)
+    End Sub
+
+    <Fact>
+    Public Sub ThongKeDangKy_TheoLopHanhChinh_SavesTheTickedClassesRegistrationsToASheetPerClass()
+        Dim k = NewRegistrations(NamHoc)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "xr-dang-ky.xlsx")
+        IO.File.Delete(file)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKy_TheoLopHanhChinh()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                frm.luDot.EditValue = k("PLAN_HocKyDangKy_TC")
+                frm.trvLop.trvLop.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = k("dmHe")).Nodes(0).Nodes(0).Nodes(0).Checked = True
+                Using m As New ModalForms(Sub(f) SaveAs(file, f))
+                    frm.btnThongKeSinhVienDangKy.PerformClick()
+                End Using
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim ws = pkg.Workbook.Worksheets.Single()
+                Assert.Equal("XR-LOP", ws.Name)
+                Dim cells = ws.Cells.Select(Function(c) c.Text).ToList()
+                Assert.Contains("XR1", cells)
+                Assert.Contains("Môn đăng ký XR", cells)
+            End Using
+        Finally
+            DeleteRegistrations(k)
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TongHopHocLaiCaiThien_ThongKeNguyenVong_SavesEachSubjectsRequestsPerIntake()
+        Dim k = NewRegistrations(NamHoc)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "xr-nguyen-vong.xlsx")
+        IO.File.Delete(file)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_TongHopHocLaiCaiThien()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = k("PLAN_HocKyDangKy_TC")
+                Using m As New ModalForms(Sub(f) SaveAs(file, f))
+                    frm.btnThongKeNguyenVongDangKy.PerformClick()
+                End Using
+            End Using
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim cells = pkg.Workbook.Worksheets.First().Cells.Select(Function(c) c.Text).ToList()
+                Assert.Contains("Môn đăng ký XR", cells)
+                Assert.Contains("DANH SÁCH CÁC HỌC PHẦN ĐĂNG KÝ: 1", cells)
+            End Using
+        Finally
+            DeleteRegistrations(k)
+            IO.File.Delete(file)
+        End Try
     End Sub
 End Class
