@@ -73,6 +73,12 @@ Public Class ClassOpeningReportTests
                End Function
     End Function
 
+    ' The texts a dialog shows (a message box draws its own).
+    Private Shared Function Said(f As Form) As String
+        Dim box = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return String.Join(" ", f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).Select(Function(c) c.Text)) & If(box Is Nothing, "", " " & CStr(box.GetValue(f)))
+    End Function
+
     ' The preview the last button opened, as its texts without blanks.
     Private Shared Function Printed() As List(Of String)
         Return TimetableGridTests.ReportTexts().Where(Function(t) t <> "").ToList()
@@ -275,8 +281,7 @@ Public Class ClassOpeningReportTests
         Try
             Using answer As New TimetableGridTests.Modals(Function(f)
                                                               Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                                                              Dim said = String.Join(" ", f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).Select(Function(c) c.Text))
-                                                              If yes Is Nothing AndAlso f.Text = "Thông báo" AndAlso Not said.Contains("Thành công") Then errors.Add(said)
+                                                              If yes Is Nothing AndAlso f.Text = "Thông báo" AndAlso Not Said(f).Contains("Thành công") Then errors.Add(Said(f))
                                                               If yes Is Nothing Then Return SaveTo("")(f)
                                                               yes.PerformClick()
                                                               Return True
@@ -287,12 +292,39 @@ Public Class ClassOpeningReportTests
                                (frm.btnChuyenTinhChatLopSangLT, "isThuc_hanh", "False"), (frm.btnKhoaLopTinChi, "Lock_lop_tc", "True"),
                                (frm.btnMoKhoaLopTinChi, "Lock_lop_tc", "False"), (frm.btnChuyenTinhChatLopHocLai, "(SELECT Hoc_lai FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = a.ID_lop_tc)", "1"),
                                (frm.btnXoaTinhChatLopHocLai, "(SELECT Hoc_lai FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = a.ID_lop_tc)", "0"),
-                               (frm.btnCapNhatSiSoMax, "So_sv_max", "50"), (frm.btnHuyLopTinChi, "CONCAT(Huy_lop, ':', Ly_do)", "1:Mã cb admin hủy lớp vì ...")}
+                               (frm.btnCapNhatSiSoMax, "So_sv_max", "50"),
+                               (frm.btnCapNhatSiSoMaxTheoSiSoPhamVi, "So_sv_max", "1"), (frm.btnHuyLopTinChi, "CONCAT(Huy_lop, ':', Ly_do)", "1:Mã cb admin hủy lớp vì ...")}
                     Tick(frm, d)
                     s.Item1.PerformClick()
                     Assert.Equal(s.Item3, Convert.ToString(Connect.ExecuteScalar("SELECT " & s.Item2 & " FROM PLAN_LopTinChi_TC a WHERE ID_lop_tc = " & d(1)(3))))
                 Next
                 Assert.Empty(errors)
+            End Using
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+
+    ' Deleting the focused class (context menu) is refused while students are registered in it.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_XoaLop_DeletesTheFocusedClassOnceNoStudentIsRegistered()
+        Dim d = Make()
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              seen.Add(Said(f))
+                                                              Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                                              If yes IsNot Nothing Then yes.PerformClick()
+                                                              Return yes IsNot Nothing
+                                                          End Function), frm = Open(d)
+                frm.mnXoaLop.PerformClick()
+                Assert.Contains(seen, Function(x) x.Contains("Lớp này đã có sinh viên đăng ký, bạn hãy hủy lớp thay vì xóa"))
+                Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & d(1)(3))))
+                Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & Sv & "'")
+                Tick(frm, d)
+                frm.mnXoaLop.PerformClick()
+                Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & d(1)(3))))
+                Assert.Equal(0, frm.bgrvDanhSach.DataRowCount)
             End Using
         Finally
             Drop(d)
