@@ -152,9 +152,9 @@ Public Class ClassOpeningReportTests
         End Try
     End Sub
 
-    ' The attendance lists are workbooks of one sheet per ticked class, split into the number of columns typed.
+    ' The attendance lists are workbooks of one sheet per ticked class, split into the number of columns typed; the list exports to a workbook.
     <Fact>
-    Public Sub MoLopVaPhanPhong_AttendanceListsSaveASheetPerClass()
+    Public Sub MoLopVaPhanPhong_AttendanceListsAndTheListSaveWorkbooks()
         Dim d = Make()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "F-DiemDanh.xlsx")
         Try
@@ -170,6 +170,11 @@ Public Class ClassOpeningReportTests
                         Assert.Contains("Thử", cells)
                     End Using
                 Next
+                IO.File.Delete(file)
+                frm.btnXuatExcel.PerformClick()
+                Using book As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                    Assert.Contains("TKB-TC.1", book.Workbook.Worksheets.Single().Cells.Select(Function(c) c.Text))
+                End Using
             End Using
         Finally
             IO.File.Delete(file)
@@ -328,6 +333,37 @@ Public Class ClassOpeningReportTests
             End Using
         Finally
             Drop(d)
+        End Try
+    End Sub
+
+    ' Moving the ticked class to another registration period (its dialog) moves the class's subject offer there.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_ChuyenDot_MovesTheTickedClassToTheChosenPeriod()
+        Dim d = Make()
+        Dim ky2 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2031-2032', 2, '2031-10-01', '2031-10-20') SELECT @@IDENTITY"))
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              seen.Add(f.Text & ": " & Said(f))
+                                                              Dim c = TryCast(f, lorlaVia_ChuyenDotDangKyChoLopTinChi)
+                                                              If c IsNot Nothing Then
+                                                                  c.luHocKy.EditValue = 1
+                                                                  c.luNamHoc.EditValue = 2031
+                                                                  c.luKyDangKy.EditValue = ky2
+                                                                  c.btnLuu.PerformClick()
+                                                                  Return False
+                                                              End If
+                                                              Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                                              If yes IsNot Nothing Then yes.PerformClick()
+                                                              Return yes IsNot Nothing
+                                                          End Function), frm = Open(d)
+                frm.btnChuyenDotChoLopTinChi.PerformClick()
+            End Using
+            Assert.Contains(seen, Function(x) x.EndsWith("Hoàn thành !!"))
+            Assert.Equal(ky2, CInt(Connect.ExecuteScalar("SELECT Ky_dang_ky FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & d(1)(2))))
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky2)
         End Try
     End Sub
 End Class
