@@ -366,4 +366,30 @@ Public Class ClassOpeningReportTests
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky2)
         End Try
     End Sub
+
+    ' Moving the ticked class to another site (its dialog) puts it under a copy of its subject offer for that site.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_ChuyenCoSo_MovesTheTickedClassToACopyOfItsSubjectForTheSite()
+        Dim d = Make()
+        Connect.Execute("INSERT INTO dmBaoCaoTieuDe (ID_co_so, Ten_co_so) VALUES (9081, N'Cơ sở hai')")
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim c = TryCast(f, lorlaVia_ChonCoSo)
+                                                              If c Is Nothing Then Return False
+                                                              c.cmbID_co_co.SelectedValue = 9081
+                                                              c.btnChon.PerformClick()
+                                                              Return True
+                                                          End Function), frm = Open(d)
+                frm.btnChuyenCoSoChoLop.PerformClick()
+            End Using
+            Dim r = Connect.SelectTable("SELECT m.ID_mon_tc, m.ID_co_so_dao_tao, m.Ky_dang_ky, m.Ky_hieu_lop_tc FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE l.ID_lop_tc = " & d(1)(3)).Rows(0)
+            Assert.NotEqual(d(1)(2), CInt(r("ID_mon_tc")))
+            Assert.Equal({"9081", CStr(d(1)(0)), "TKB-TC"}, {CStr(r("ID_co_so_dao_tao")), CStr(r("Ky_dang_ky")), CStr(r("Ky_hieu_lop_tc"))})
+        Finally
+            Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_mon_tc = " & d(1)(2) & " WHERE ID_lop_tc = " & d(1)(3))
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & d(1)(0) & " AND ID_mon_tc <> " & d(1)(2))
+            Connect.Execute("DELETE FROM dmBaoCaoTieuDe WHERE ID_co_so = 9081")
+            Drop(d)
+        End Try
+    End Sub
 End Class

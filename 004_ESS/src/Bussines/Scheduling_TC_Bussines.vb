@@ -93,7 +93,7 @@ Namespace ESS.Bussines
         Private Sub Load()
             ds_sukiens.Items.Clear() : ds_sukiens.Rows.Clear()
             ' With each session, the columns of its class that the planning list shows (scope from the first administrative class the class is open to).
-            Dim dt As DataTable = Q("SELECT s.ID, s.ID_lop_tc, l.ID_mon_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, CASE WHEN l.isThuc_hanh = 1 THEN N'T.hành' ELSE N'L.Thuyết' END AS Tinh_chat, l.So_sv_max, l.So_sv_min, l.So_tiet_tuan, l.Lock_lop_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, " &
+            Dim dt As DataTable = Q("SELECT s.ID, s.ID_lop_tc, l.ID_mon_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, CASE WHEN l.isThuc_hanh = 1 THEN N'T.hành' ELSE N'L.Thuyết' END AS Tinh_chat, l.So_sv_max, l.So_sv_min, l.So_tiet_tuan, l.Lock_lop_tc, m.ID_co_so_dao_tao AS ID_co_so, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, " &
                 "s.Thu, s.Tiet, s.So_tiet, s.Ca_hoc, s.ID_phong, p.So_phong, s.ID_cb, gv.Ho_ten, s.Tu_ngay, s.Den_ngay, s.Tu_tuan, s.Den_tuan, s.Loai_tiet, s.Da_xep_lich, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so, " &
                 "sl.ID_he, he.Ten_he, sl.Khoa_hoc, sl.ID_khoa, kh.Ten_khoa, cn.ID_nganh, ng.Ten_nganh, sl.ID_chuyen_nganh, cn.Chuyen_nganh, dm.ID_bm AS ID_BM, bm.Bo_mon, bm.ID_khoa AS ID_khoa_quan_ly, " &
