@@ -392,4 +392,26 @@ Public Class ClassOpeningReportTests
             Drop(d)
         End Try
     End Sub
+
+    ' Cells edited in the class list (size, name, weeks) are saved to the class by Lưu.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_Save_WritesTheEditedCellsToTheClass()
+        Dim d = Make()
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              seen.Add(f.Text & ": " & Said(f))
+                                                              Return False
+                                                          End Function), frm = Open(d)
+                Dim v = frm.bgrvDanhSach
+                v.SetRowCellValue(v.FocusedRowHandle, "So_sv_max", 70)
+                v.SetRowCellValue(v.FocusedRowHandle, "Ten_lop_tc", "TKB-TC.9")
+                frm.btnSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: OK Cập nhật thành công"}, seen)
+            Assert.Equal("70:TKB-TC.9:" & d(0)(4) & ":1:2:" & Gv, String.Join(":", Connect.SelectTable("SELECT So_sv_max, Ten_lop_hp, ID_lops, Tu_tuan, Den_tuan, ID_cb FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & d(1)(3)).Rows(0).ItemArray))
+        Finally
+            Drop(d)
+        End Try
+    End Sub
 End Class

@@ -93,14 +93,14 @@ Namespace ESS.Bussines
         Private Sub Load()
             ds_sukiens.Items.Clear() : ds_sukiens.Rows.Clear()
             ' With each session, the columns of its class that the planning list shows (scope from the first administrative class the class is open to).
-            Dim dt As DataTable = Q("SELECT s.ID, s.ID_lop_tc, l.ID_mon_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, CASE WHEN l.isThuc_hanh = 1 THEN N'T.hành' ELSE N'L.Thuyết' END AS Tinh_chat, l.So_sv_max, l.So_sv_min, l.So_tiet_tuan, l.Lock_lop_tc, m.ID_co_so_dao_tao AS ID_co_so, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, " &
+            Dim dt As DataTable = Q("SELECT s.ID, s.ID_lop_tc, l.ID_mon_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, CASE WHEN l.isThuc_hanh = 1 THEN N'T.hành' ELSE N'L.Thuyết' END AS Tinh_chat, l.So_sv_max, l.So_sv_min, l.So_tiet_tuan, l.Lock_lop_tc, m.ID_co_so_dao_tao AS ID_co_so, CAST(0 AS BIT) AS Changed, CAST(0 AS BIT) AS isChangedHeSo, m.He_so, l.He_so_ngoai_gio, m.So_tin_chi_lt, m.So_tin_chi_th, l.Loai_lop, ISNULL(l.is_MienHoc, 0) AS Is_MienHoc, ISNULL(k.Hoc_tu_nguyen, 0) AS Tu_nguyen, ISNULL(sl.isLop_chat_luong_cao, 0) AS isLop_chat_luong_cao, l.So_tiet_tuan / 5 AS So_buoi_tuan, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, " &
                 "s.Thu, s.Tiet, s.So_tiet, s.Ca_hoc, s.ID_phong, p.So_phong, s.ID_cb, gv.Ho_ten, s.Tu_ngay, s.Den_ngay, s.Tu_tuan, s.Den_tuan, s.Loai_tiet, s.Da_xep_lich, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so, " &
                 "sl.ID_he, he.Ten_he, sl.Khoa_hoc, sl.ID_khoa, kh.Ten_khoa, cn.ID_nganh, ng.Ten_nganh, sl.ID_chuyen_nganh, cn.Chuyen_nganh, dm.ID_bm AS ID_BM, bm.Bo_mon, bm.ID_khoa AS ID_khoa_quan_ly, " &
                 "l.STT_lop AS idx_lop, m.So_tin_chi AS So_hoc_trinh, m.Ly_thuyet, m.Thuc_hanh, m.Bai_tap, m.Bai_tap_lon, ISNULL(m.Ly_thuyet,0) + ISNULL(m.Thuc_hanh,0) + ISNULL(m.Bai_tap,0) + ISNULL(m.Bai_tap_lon,0) AS Tong_tiet, " &
                 "m.Ky_hieu_lop_tc, l.Ten_lop_hp AS Ten_lop_tc, gv.Ho_ten AS Giao_vien, l.ID_cb2 AS ID_CB2, gv2.Ho_ten AS Giao_vien2, l.ID_cb3 AS ID_CB3, gv3.Ho_ten AS Giao_vien3, " &
                 "p.So_phong AS Phong_hoc, p.So_phong AS Ten_phong, CAST(0 AS BIT) AS Chon, CONCAT(CONVERT(NVARCHAR(10), s.Tu_ngay, 103), ' - ', CONVERT(NVARCHAR(10), s.Den_ngay, 103)) AS Thoi_gian, CONCAT(s.Tu_tuan, ' - ', s.Den_tuan) AS Giai_doan " &
-                "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+                "FROM PLAN_SukiensTinChi_TC s JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon LEFT JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky " &
                 "LEFT JOIN dmPhongHoc p ON p.ID_phong = s.ID_phong LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = s.ID_cb LEFT JOIN PLAN_GiaoVien gv2 ON gv2.ID_cb = l.ID_cb2 LEFT JOIN PLAN_GiaoVien gv3 ON gv3.ID_cb = l.ID_cb3 " &
                 "LEFT JOIN dmBoMon bm ON bm.ID_bm = dm.ID_bm LEFT JOIN STU_Lop sl ON sl.ID_lop = (SELECT MIN(pv.ID_lop) FROM PLAN_PhamViDangKyLop_TC pv WHERE pv.ID_lop_tc = l.ID_lop_tc) " &
                 "LEFT JOIN dmHe he ON he.ID_he = sl.ID_he LEFT JOIN dmKhoa kh ON kh.ID_khoa = sl.ID_khoa LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = sl.ID_chuyen_nganh LEFT JOIN dmNganh ng ON ng.ID_nganh = cn.ID_nganh " &
@@ -340,7 +340,9 @@ Namespace ESS.Bussines
             Dim r As DataRow = dt.Rows(0)
             Return New ESSLopTinChi With {.ID_lop_tc = ID_lop_tc, .ID_mon_tc = N(r("ID_mon_tc")), .Ten_lop_hp = Str(r("Ten_lop_hp")), .STT_lop = N(r("STT_lop")), .ID_lops = Str(r("ID_lops")),
                 .Tu_tuan = N(r("Tu_tuan")), .Den_tuan = N(r("Den_tuan")), .Tu_ngay = D(r("Tu_ngay")), .Den_ngay = D(r("Den_ngay")), .So_sv_max = N(r("So_sv_max")), .So_sv_min = N(r("So_sv_min")),
-                .ID_lop_lt = N(r("ID_lop_lt")), .isThuc_hanh = N(r("isThuc_hanh")) <> 0, .ID_phong = N(r("ID_phong")), .ID_cb = Str(r("ID_cb")), .Ca_hoc = N(r("Ca_hoc"))}
+                .ID_lop_lt = N(r("ID_lop_lt")), .isThuc_hanh = N(r("isThuc_hanh")) <> 0, .ID_phong = N(r("ID_phong")), .ID_cb = Str(r("ID_cb")), .Ca_hoc = N(r("Ca_hoc")),
+                .ID_dts = Str(r("ID_dts")), .ID_cb2 = Str(r("ID_cb2")), .ID_cb3 = Str(r("ID_cb3")), .ID_cb4 = Str(r("ID_cb4")), .ID_cb5 = Str(r("ID_cb5")), .ID_kh_mon = N(r("ID_kh_mon")), .Nhom_nganh = Str(r("Nhom_nganh")),
+                .Nhom_chuyen_nganh = Str(r("Nhom_chuyen_nganh")), .Nhom_dang_ky = Str(r("Nhom_dang_ky")), .Loai_lop = N(r("Loai_lop")), .ID_lop_con = N(r("ID_lop_con")), .So_tiet_tuan = N(r("So_tiet_tuan"))}
         End Function
 
         ' Period blocks of a class's sessions: Thu, Tu_tiet, Den_tiet, So_tiet.
