@@ -73,6 +73,12 @@ Public Class ClassOpeningReportTests
                End Function
     End Function
 
+    ' The texts a dialog shows (a message box draws its own).
+    Private Shared Function Said(f As Form) As String
+        Dim box = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return String.Join(" ", f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).Select(Function(c) c.Text)) & If(box Is Nothing, "", " " & CStr(box.GetValue(f)))
+    End Function
+
     ' The preview the last button opened, as its texts without blanks.
     Private Shared Function Printed() As List(Of String)
         Return TimetableGridTests.ReportTexts().Where(Function(t) t <> "").ToList()
@@ -146,9 +152,9 @@ Public Class ClassOpeningReportTests
         End Try
     End Sub
 
-    ' The attendance lists are workbooks of one sheet per ticked class, split into the number of columns typed.
+    ' The attendance lists are workbooks of one sheet per ticked class, split into the number of columns typed; the list exports to a workbook.
     <Fact>
-    Public Sub MoLopVaPhanPhong_AttendanceListsSaveASheetPerClass()
+    Public Sub MoLopVaPhanPhong_AttendanceListsAndTheListSaveWorkbooks()
         Dim d = Make()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "F-DiemDanh.xlsx")
         Try
@@ -164,6 +170,11 @@ Public Class ClassOpeningReportTests
                         Assert.Contains("Thử", cells)
                     End Using
                 Next
+                IO.File.Delete(file)
+                frm.btnXuatExcel.PerformClick()
+                Using book As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                    Assert.Contains("TKB-TC.1", book.Workbook.Worksheets.Single().Cells.Select(Function(c) c.Text))
+                End Using
             End Using
         Finally
             IO.File.Delete(file)
@@ -275,8 +286,7 @@ Public Class ClassOpeningReportTests
         Try
             Using answer As New TimetableGridTests.Modals(Function(f)
                                                               Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                                                              Dim said = String.Join(" ", f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).Select(Function(c) c.Text))
-                                                              If yes Is Nothing AndAlso f.Text = "Thông báo" AndAlso Not said.Contains("Thành công") Then errors.Add(said)
+                                                              If yes Is Nothing AndAlso f.Text = "Thông báo" AndAlso Not Said(f).Contains("Thành công") Then errors.Add(Said(f))
                                                               If yes Is Nothing Then Return SaveTo("")(f)
                                                               yes.PerformClick()
                                                               Return True
@@ -287,13 +297,119 @@ Public Class ClassOpeningReportTests
                                (frm.btnChuyenTinhChatLopSangLT, "isThuc_hanh", "False"), (frm.btnKhoaLopTinChi, "Lock_lop_tc", "True"),
                                (frm.btnMoKhoaLopTinChi, "Lock_lop_tc", "False"), (frm.btnChuyenTinhChatLopHocLai, "(SELECT Hoc_lai FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = a.ID_lop_tc)", "1"),
                                (frm.btnXoaTinhChatLopHocLai, "(SELECT Hoc_lai FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = a.ID_lop_tc)", "0"),
-                               (frm.btnCapNhatSiSoMax, "So_sv_max", "50"), (frm.btnHuyLopTinChi, "CONCAT(Huy_lop, ':', Ly_do)", "1:Mã cb admin hủy lớp vì ...")}
+                               (frm.btnCapNhatSiSoMax, "So_sv_max", "50"),
+                               (frm.btnCapNhatSiSoMaxTheoSiSoPhamVi, "So_sv_max", "1"), (frm.btnHuyLopTinChi, "CONCAT(Huy_lop, ':', Ly_do)", "1:Mã cb admin hủy lớp vì ...")}
                     Tick(frm, d)
                     s.Item1.PerformClick()
                     Assert.Equal(s.Item3, Convert.ToString(Connect.ExecuteScalar("SELECT " & s.Item2 & " FROM PLAN_LopTinChi_TC a WHERE ID_lop_tc = " & d(1)(3))))
                 Next
                 Assert.Empty(errors)
             End Using
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+
+    ' Deleting the focused class (context menu) is refused while students are registered in it.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_XoaLop_DeletesTheFocusedClassOnceNoStudentIsRegistered()
+        Dim d = Make()
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              seen.Add(Said(f))
+                                                              Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                                              If yes IsNot Nothing Then yes.PerformClick()
+                                                              Return yes IsNot Nothing
+                                                          End Function), frm = Open(d)
+                frm.mnXoaLop.PerformClick()
+                Assert.Contains(seen, Function(x) x.Contains("Lớp này đã có sinh viên đăng ký, bạn hãy hủy lớp thay vì xóa"))
+                Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & d(1)(3))))
+                Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & Sv & "'")
+                Tick(frm, d)
+                frm.mnXoaLop.PerformClick()
+                Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & d(1)(3))))
+                Assert.Equal(0, frm.bgrvDanhSach.DataRowCount)
+            End Using
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+
+    ' Moving the ticked class to another registration period (its dialog) moves the class's subject offer there.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_ChuyenDot_MovesTheTickedClassToTheChosenPeriod()
+        Dim d = Make()
+        Dim ky2 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2031-2032', 2, '2031-10-01', '2031-10-20') SELECT @@IDENTITY"))
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              seen.Add(f.Text & ": " & Said(f))
+                                                              Dim c = TryCast(f, lorlaVia_ChuyenDotDangKyChoLopTinChi)
+                                                              If c IsNot Nothing Then
+                                                                  c.luHocKy.EditValue = 1
+                                                                  c.luNamHoc.EditValue = 2031
+                                                                  c.luKyDangKy.EditValue = ky2
+                                                                  c.btnLuu.PerformClick()
+                                                                  Return False
+                                                              End If
+                                                              Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                                              If yes IsNot Nothing Then yes.PerformClick()
+                                                              Return yes IsNot Nothing
+                                                          End Function), frm = Open(d)
+                frm.btnChuyenDotChoLopTinChi.PerformClick()
+            End Using
+            Assert.Contains(seen, Function(x) x.EndsWith("Hoàn thành !!"))
+            Assert.Equal(ky2, CInt(Connect.ExecuteScalar("SELECT Ky_dang_ky FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & d(1)(2))))
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky2)
+        End Try
+    End Sub
+
+    ' Moving the ticked class to another site (its dialog) puts it under a copy of its subject offer for that site.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_ChuyenCoSo_MovesTheTickedClassToACopyOfItsSubjectForTheSite()
+        Dim d = Make()
+        Connect.Execute("INSERT INTO dmBaoCaoTieuDe (ID_co_so, Ten_co_so) VALUES (9081, N'Cơ sở hai')")
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim c = TryCast(f, lorlaVia_ChonCoSo)
+                                                              If c Is Nothing Then Return False
+                                                              c.cmbID_co_co.SelectedValue = 9081
+                                                              c.btnChon.PerformClick()
+                                                              Return True
+                                                          End Function), frm = Open(d)
+                frm.btnChuyenCoSoChoLop.PerformClick()
+            End Using
+            Dim r = Connect.SelectTable("SELECT m.ID_mon_tc, m.ID_co_so_dao_tao, m.Ky_dang_ky, m.Ky_hieu_lop_tc FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE l.ID_lop_tc = " & d(1)(3)).Rows(0)
+            Assert.NotEqual(d(1)(2), CInt(r("ID_mon_tc")))
+            Assert.Equal({"9081", CStr(d(1)(0)), "TKB-TC"}, {CStr(r("ID_co_so_dao_tao")), CStr(r("Ky_dang_ky")), CStr(r("Ky_hieu_lop_tc"))})
+        Finally
+            Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_mon_tc = " & d(1)(2) & " WHERE ID_lop_tc = " & d(1)(3))
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & d(1)(0) & " AND ID_mon_tc <> " & d(1)(2))
+            Connect.Execute("DELETE FROM dmBaoCaoTieuDe WHERE ID_co_so = 9081")
+            Drop(d)
+        End Try
+    End Sub
+
+    ' Cells edited in the class list (size, name, weeks) are saved to the class by Lưu.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_Save_WritesTheEditedCellsToTheClass()
+        Dim d = Make()
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              seen.Add(f.Text & ": " & Said(f))
+                                                              Return False
+                                                          End Function), frm = Open(d)
+                Dim v = frm.bgrvDanhSach
+                v.SetRowCellValue(v.FocusedRowHandle, "So_sv_max", 70)
+                v.SetRowCellValue(v.FocusedRowHandle, "Ten_lop_tc", "TKB-TC.9")
+                frm.btnSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: OK Cập nhật thành công"}, seen)
+            Assert.Equal("70:TKB-TC.9:" & d(0)(4) & ":1:2:" & Gv, String.Join(":", Connect.SelectTable("SELECT So_sv_max, Ten_lop_hp, ID_lops, Tu_tuan, Den_tuan, ID_cb FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & d(1)(3)).Rows(0).ItemArray))
         Finally
             Drop(d)
         End Try
