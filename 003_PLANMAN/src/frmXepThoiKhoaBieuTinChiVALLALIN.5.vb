@@ -220,7 +220,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
             Dim frm As lorlaVia_LichPhongTheoTuanThu
             ' CInt fails on an empty or non-numeric term or week. The exception is caught, and the
             ' check form does not open.
-            frm = New lorlaVia_LichPhongTheoTuanThu(CInt(cmbHocKy.Text), cmbNamHoc.Text, mKy_dang_ky, CInt(cmbTuanThu.SelectedValue))
+            frm = New lorlaVia_LichPhongTheoTuanThu(CInt(cmbHocKy.Text), cmbNamHoc.Text, mKy_dang_ky, GetTuanThu(CInt(cmbTuanThu.SelectedValue)))
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
         Catch ex As Exception

@@ -20,7 +20,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
         Try
 
             ' Passes the term and year as the combo texts, plus the selected week.
-            Dim kt As New lorlaVia_LichLopHanhChinhTheoTuanThu(cmbHocKy.Text, cmbNamHoc.Text, mKy_dang_ky, cmbTuanThu.SelectedValue)
+            Dim kt As New lorlaVia_LichLopHanhChinhTheoTuanThu(cmbHocKy.Text, cmbNamHoc.Text, mKy_dang_ky, GetTuanThu(cmbTuanThu.SelectedValue))
             kt.StartPosition = FormStartPosition.CenterScreen
             kt.ShowDialog()
         Catch ex As Exception

@@ -223,4 +223,64 @@ Public Class CreditTimetableReportTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
+    ' The text of field in the grid row whose key field holds key.
+    Private Shared Function Cell(v As DevExpress.XtraGrid.Views.Grid.GridView, key As String, value As String, field As String) As String
+        Return Convert.ToString(v.GetRowCellValue(Enumerable.Range(0, v.RowCount).Single(Function(h) Convert.ToString(v.GetRowCellValue(h, key)) = value), field))
+    End Function
+
+    <Fact>
+    Public Sub KiemTraLichLopHanhChinh_ShowsTheClassesBusyPeriodsOfEachDayOfTheWeek()
+        Dim ids As Integer() = Nothing, tc As Integer() = Nothing, gv As String = Nothing
+        Dim d = MakeData(ids, tc, gv)
+        Dim days As String() = Nothing, culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Assert.True(Program.SignIn("admin"))
+            Using frm = Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f)
+                                                                                  Dim l = TryCast(f, lorlaVia_LichLopHanhChinhTheoTuanThu)
+                                                                                  If l Is Nothing Then Return False
+                                                                                  l.btnTai.PerformClick()
+                                                                                  days = Enumerable.Range(0, 7).Select(Function(t) Cell(l.grvDanhSach, "Ten_lop", "TKB-L1", "T_" & t)).ToArray()
+                                                                                  Return False
+                                                                              End Function)
+                frm.mnKiemTraLichBanLopHanhChinh.PerformClick()
+            End Using
+            Assert.Equal({"------", "123---", "------", "------", "------", "------", "------"}, days)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            DropData(ids, tc, gv, d)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub KiemTraLichTrung_ListsTheClassesSessionsThatClashInTheirClassAndRoom()
+        Dim ids = TimetableGridTests.MakePlan(2029)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim ltc = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & tc(2) & ", N'TKB-TC.2', N'" & ids(4) & "', 2, 0, 0, 0) SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & ltc & ", 1, 2, 2, 1, 1, 2029, 2029, " & tc(4) & ", '2029-09-04', '2029-09-04')")
+        Dim clashes As New List(Of String)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f)
+                                                                                  Dim k = TryCast(f, lorlaVia_ThongKeTrungSuKien)
+                                                                                  If k Is Nothing Then Return False
+                                                                                  k.btnTongHopTrungPhamVi.PerformClick()
+                                                                                  For Each g In {k.grcTrungPhamVi, k.grcTrungPhongHoc}
+                                                                                      clashes.Add(String.Join(",", CType(g.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_lop_tc").ToString & ":" & r("Dien_giai").ToString)))
+                                                                                  Next
+                                                                                  Return False
+                                                                              End Function)
+                frm.mnKiemTraLichTrung.PerformClick()
+            End Using
+            ' the second class starts within the first one's periods (its class and room): a clash in both lists
+            Assert.Equal({"TKB-TC.2:Sự kiện check,TKB-TC.1:Sự kiện trùng", "TKB-TC.2:Sự kiện check,TKB-TC.1:Sự kiện trùng"}, clashes)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ltc & vbCrLf & "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+
 End Class
