@@ -294,6 +294,35 @@ Public Class TimetableReportTests
         End Try
     End Sub
     <Fact>
+    Public Sub ThoiKhoaBieuTheoDot_PlacesThePeriodsUnplacedSessionsAutomatically()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Thu = -1, Tiet = -1 WHERE ID_lop_tc = " & tc(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
+                                                                  If o Is Nothing Then Return False
+                                                                  o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030 : o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
+                                                                  Return True
+                                                              End Function)
+                    frm.cmdMo.PerformClick()
+                    frm.XếpThờiKhóaBiểuLớpTínChỉTựĐộngToolStripMenuItem.PerformClick()
+                    Assert.Contains(answer.Seen, Function(x) x.Contains("Xếp tự động hoàn thành"))
+                End Using
+                Dim fg = frm.fg
+                Assert.Equal("Thứ 2(T1-3)", fg(Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CInt(fg(i, "ID_lop_tc")) = tc(3)), "Thoi_gian"))
+            End Using
+            Assert.Equal("0.0.True", String.Join(".", Connect.SelectTable("SELECT Thu, Tiet, Da_xep_lich FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3)).Rows(0).ItemArray))
+        Finally
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub XepLichTheoPhong_PrintsTheFreeRoomsOfEachFloorInTheDatesAndPeriodsTyped()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)

@@ -281,8 +281,9 @@ Namespace ESS.Bussines
             XepTuDong(True)
         End Sub
 
+        ' Places lectures and practice groups and writes the places (the screen reloads the period from the database after it).
         Public Sub Tu_dong()
-            XepTuDong(False) : XepTuDong(True)
+            XepTuDong(False) : XepTuDong(True) : SaveDB()
         End Sub
 
         ' ---- lists ----
