@@ -323,6 +323,34 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
+    Public Sub ThoiKhoaBieuTheoDot_MakesTheSessionsOfTheClassesPeriodsAWeek()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        ' the class has 5 periods a week and no session: one of 2 periods and one of 3 are made over its dates
+        Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET So_tiet_tuan = 5, Tu_ngay = '2030-09-03', Den_ngay = '2030-09-16' WHERE ID_lop_tc = " & tc(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
+                                                                  If o Is Nothing Then Return False
+                                                                  o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030 : o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
+                                                                  Return True
+                                                              End Function)
+                    frm.cmdMo.PerformClick()
+                End Using
+                frm.btnTaoSK.PerformClick()
+            End Using
+            Assert.Equal({"-1.-1.2.03/09/2030", "-1.-1.3.03/09/2030"}, Connect.SelectTable("SELECT Thu, Tiet, So_tiet, Tu_ngay FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY ID").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "." & r(1) & "." & r(2) & "." & CDate(r(3)).ToString("dd/MM/yyyy")))
+        Finally
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub XepLichTheoPhong_PrintsTheFreeRoomsOfEachFloorInTheDatesAndPeriodsTyped()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)

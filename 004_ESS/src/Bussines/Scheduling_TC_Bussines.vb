@@ -393,7 +393,7 @@ Namespace ESS.Bussines
         ' The period's credit classes as the class timetable screens lay them out, one row each: 15 key columns (hidden there),
         ' the subject and class fields, lecturers, rooms and times of its sessions, ID_phong, ID_cb, Giai_doan, then one column
         ' "T<week of year>" per week the screens head (a Monday-Sunday span of the period, "H" where the class has sessions)
-        ' and the administrative classes last.
+        ' and the administrative classes, then the class's first and last day.
         Public Function Baocao_TKB_Lop(Optional filter As Object = Nothing) As DataTable
             Dim dt As New DataTable
             For Each c In {"ID_lop_tc", "ID_mon_tc", "idx_lop", "ID_mon", "ID_lop_lt", "isThuc_hanh", "STT_lop", "ID_lops", "ID_he", "ID_khoa", "ID_nganh", "ID_chuyen_nganh", "Khoa_hoc", "ID_khoa_quan_ly", "Ky_dang_ky",
@@ -411,13 +411,13 @@ Namespace ESS.Bussines
                 cur = cur.AddDays(1)
             End While
             For Each w In weeks : dt.Columns.Add("T" & w.Item1, GetType(String)) : Next
-            dt.Columns.Add("Ten_lop_sinh_hoat", GetType(String))
+            dt.Columns.Add("Ten_lop_sinh_hoat", GetType(String)) : dt.Columns.Add("Tu_ngay", GetType(Date)) : dt.Columns.Add("Den_ngay", GetType(Date))
             Dim lops As Dictionary(Of Integer, DataRow) = Q("SELECT l.ID_lop, l.Ten_lop, l.ID_he, l.ID_khoa, l.Khoa_hoc, l.ID_chuyen_nganh, cn.ID_nganh FROM STU_Lop l LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = l.ID_chuyen_nganh").Rows.Cast(Of DataRow).ToDictionary(Function(r) N(r("ID_lop")))
             Dim rooms As Dictionary(Of Integer, String) = Q("SELECT ID_phong, So_phong FROM dmPhongHoc").Rows.Cast(Of DataRow).ToDictionary(Function(r) N(r("ID_phong")), Function(r) Str(r("So_phong")))
             Dim gvs As Dictionary(Of String, String) = Q("SELECT ID_cb, Ho_ten FROM PLAN_GiaoVien").Rows.Cast(Of DataRow).GroupBy(Function(r) Str(r("ID_cb"))).ToDictionary(Function(g) g.Key, Function(g) Str(g.First()("Ho_ten")))
             Dim pick = MonFilter(filter)
             For Each c As DataRow In Q("SELECT l.ID_lop_tc, l.ID_mon_tc, m.ID_mon, l.ID_lop_lt, l.isThuc_hanh, l.STT_lop, l.ID_lops, bm.ID_khoa AS ID_khoa_quan_ly, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Ly_thuyet, m.Thuc_hanh, " &
-                                       "m.Bai_tap, m.Bai_tap_lon, m.Ky_hieu_lop_tc, l.Ten_lop_hp, l.So_sv_min, l.So_sv_max, l.So_tiet_tuan, l.Ca_hoc FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
+                                       "m.Bai_tap, m.Bai_tap_lon, m.Ky_hieu_lop_tc, l.Ten_lop_hp, l.So_sv_min, l.So_sv_max, l.So_tiet_tuan, l.Ca_hoc, l.Tu_ngay, l.Den_ngay FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
                                        "JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon LEFT JOIN dmBoMon bm ON bm.ID_bm = dm.ID_bm WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 ORDER BY dm.Ten_mon, l.STT_lop", P("@k", Ky_dang_ky)).Rows
                 Dim id As Integer = N(c("ID_lop_tc"))
                 Dim idx = Enumerable.Range(0, ds_sukiens.Count).Where(Function(i) ds_sukiens.Items(i).ID_lop_tc = id).ToList
@@ -427,7 +427,7 @@ Namespace ESS.Bussines
                 Dim lopIds = Str(c("ID_lops")).Split(","c).Where(Function(x) IsNumeric(x) AndAlso lops.ContainsKey(CInt(x))).Select(Function(x) lops(CInt(x))).ToList
                 Dim first As DataRow = lopIds.FirstOrDefault
                 Dim r As DataRow = dt.NewRow
-                For Each f In {"ID_lop_tc", "ID_mon_tc", "ID_mon", "ID_lop_lt", "STT_lop", "ID_lops", "ID_khoa_quan_ly", "Ky_hieu", "Ten_mon", "Ly_thuyet", "Thuc_hanh", "Bai_tap", "Bai_tap_lon", "Ky_hieu_lop_tc", "So_sv_min", "So_sv_max", "So_tiet_tuan", "Ca_hoc"}
+                For Each f In {"ID_lop_tc", "ID_mon_tc", "ID_mon", "ID_lop_lt", "STT_lop", "ID_lops", "ID_khoa_quan_ly", "Ky_hieu", "Ten_mon", "Ly_thuyet", "Thuc_hanh", "Bai_tap", "Bai_tap_lon", "Ky_hieu_lop_tc", "So_sv_min", "So_sv_max", "So_tiet_tuan", "Ca_hoc", "Tu_ngay", "Den_ngay"}
                     r(f) = c(f)
                 Next
                 r("idx_lop") = id : r("isThuc_hanh") = Str(c("isThuc_hanh")) : r("Ky_dang_ky") = Ky_dang_ky
