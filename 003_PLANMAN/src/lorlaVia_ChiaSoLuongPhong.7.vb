@@ -290,9 +290,9 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                         dvwDanhSach(i)("Chon") = False
                         Dim ID_dot_thi_du_kien As Integer = dvwDanhSach(i)("ID_dot_thi_du_kien")
                         If lstID.Contains(ID_dot_thi_du_kien) Then
-                            ' Generated courses were already locked, so this keeps the grid's lock
-                            ' flag in step with them.
-                            dvwDanhSach(i)("isLock") = True
+                            ' Generated courses are marked in the grid as the single gen marks its
+                            ' course, so that a withdrawal of the ticked courses finds them.
+                            dvwDanhSach(i)("isGen") = True
                         End If
                     Next
                 End If

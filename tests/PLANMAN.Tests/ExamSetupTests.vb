@@ -560,4 +560,38 @@ Public Class ExamSetupTests
             RemoveChia(k)
         End Try
     End Sub
+    ' The same jobs for the ticked subjects: divided by the typed capacity, locked, generated, withdrawn and unlocked.
+    <Fact>
+    Public Sub ChiaSoLuongPhong_DividesLocksGeneratesWithdrawsAndUnlocksTheTickedSubjects()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Dim planned = Function() Connect.SelectTable("SELECT isLock, isGen FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & k(0)).Rows(0).ItemArray.Select(Function(v) CBool(v)).ToArray()
+        Dim made = Function() CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_ToChucThiPhong_TC p JOIN MARK_TochucThi_TC t ON t.ID_thi = p.ID_thi_main WHERE t.ID_dot_thi = " & k(0)))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenChia(year, k(0))
+                Dim press = Sub(item As DevExpress.XtraBars.BarItem)
+                                frm.grvDanhSach.SetRowCellValue(0, "Chon", True)
+                                DirectoryScreenTests.Steps(Sub() item.PerformClick(), "Yes,OK=2")
+                            End Sub
+                press(frm.btnChiTheoSoLuongTichNhieu)
+                Assert.Equal("P 1:2,P 2:1", String.Join(",", Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & k(0) & " ORDER BY Ten_phong").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+                ' the rooms get their exam day (set in the exam schedule screen)
+                Connect.Execute("UPDATE TCT_DotThi_Phong SET Ngay_thi = '" & year & "-12-12', Tu_tiet = 0 WHERE ID_dot_thi = " & k(0))
+                press(frm.btnKhoaNhieu)
+                Assert.Equal({True, False}, planned())
+                press(frm.btnGenNhieu)
+                Assert.Equal(2, made())
+                press(frm.btnThuHoiToChucThiNhieu)
+                Assert.Equal(0, made())
+                press(frm.btnMoKhoaNhieu)
+                Assert.Equal({False, False}, planned())
+            End Using
+        Finally
+            For i As Integer = 0 To 20
+                IO.File.Delete(IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls"))
+            Next
+            RemoveChia(k)
+        End Try
+    End Sub
 End Class
