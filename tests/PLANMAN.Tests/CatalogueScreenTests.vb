@@ -224,7 +224,7 @@ Public Class CatalogueScreenTests
     End Sub
 
     <Fact>
-    Public Sub DanhSachDotDangKy_LocksUnlocksAndBacksUpAPeriodsRegistrations()
+    Public Sub DanhSachDotDangKy_LocksUnlocksAndBacksUpAPeriodsRegistrations_AndLogsTheLocks()
         Dim year As Integer = Date.Today.Year + 4
         Dim ky = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (2, N'" & year & "-" & (year + 1) & "', 1) SELECT @@IDENTITY"))
         Dim montc = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky) VALUES (990071, " & ky & ") SELECT @@IDENTITY"))
@@ -247,11 +247,18 @@ Public Class CatalogueScreenTests
                     If column Is frm.GridColumn20 Then Assert.True(locked())
                 Next
                 Assert.False(locked())
+                ' the period's lock and unlock are listed in the screen's log
+                frm.btnTraLog.PerformClick()
+                Using log = Application.OpenForms.OfType(Of lorlaVia_TraLog)().Single()
+                    Dim shown = Enumerable.Range(0, log.grvDanhSach.RowCount).Select(Function(h) CStr(log.grvDanhSach.GetRowCellValue(h, "Noi_dung"))).ToList()
+                    Assert.Contains(shown, Function(t) t.Contains("khóa dữ liệu đợt 1 học kỳ 2 năm học " & year & "-"))
+                End Using
             End Using
             copy = CStr(Connect.ExecuteScalar("SELECT Ten_bang_backup FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky))
             Assert.Equal("BK-SV", Connect.ExecuteScalar("SELECT ID_sv FROM " & copy))
         Finally
             If copy IsNot Nothing Then Connect.Execute("DROP TABLE " & copy)
+            Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Chuc_nang = N'7213' AND Noi_dung LIKE N'%" & year & "-%'")
             Connect.Execute("DELETE FROM Plan_ThongBao_NguoiNhan WHERE ID_thong_bao IN (SELECT ID_thong_bao FROM Plan_ThongBao WHERE Noi_dung LIKE N'%" & year & "-%')" & vbCrLf &
                             "DELETE FROM Plan_ThongBao WHERE Noi_dung LIKE N'%" & year & "-%'" & vbCrLf &
                             "DELETE FROM PLAN_DanhSachKyDangKyBackup WHERE Ky_dang_ky = " & ky & vbCrLf &
