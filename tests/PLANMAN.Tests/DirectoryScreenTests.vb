@@ -492,4 +492,24 @@ Public Class DirectoryScreenTests
                             "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
         End Try
     End Sub
+    <Fact>
+    Public Sub DanhSachDotDangKy_ListsTheYearPlansAndTheWeeksOfTheFocusedOne()
+        Const namHoc As String = "2093-2094"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim caption As String = Nothing
+            Using frm As New lorlaVia_DanhSachDotDangKy()
+                frm.Show()
+                Steps(Sub() frm.btnKeHoachNamDanhSach.PerformClick(), "",
+                    Sub(d As lorlaVia_DanhSachKeHoachNam)
+                        d.grvDanhSachNam.FocusedRowHandle = RowOf(d.grvDanhSachNam, "ID_kh", plan(0))
+                        caption = d.grvDanhSachTuan.ViewCaption
+                    End Sub)
+            End Using
+            Assert.Equal("Kế hoạch năm " & namHoc & " có 2 tuần", caption)
+        Finally
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
