@@ -2392,7 +2392,8 @@ CREATE TABLE dbo.[TCT_DotThi_Mon] (
     [Khoa_hocs] NVARCHAR(MAX),
     [Pham_vi_mon] NVARCHAR(200),
     [So_phut_thi] INT,
-    [So_tin_chi] FLOAT
+    [So_tin_chi] FLOAT,
+    [Ngay_ket_thuc] DATETIME
 )
 GO
 

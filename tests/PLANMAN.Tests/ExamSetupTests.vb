@@ -410,7 +410,8 @@ Public Class ExamSetupTests
         Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (Ten_lop_hp) VALUES (N'TD-LHP')")
         Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990121, N'TD-M', N'Môn tách đề')" & vbCrLf &
                         "INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, ID_lop_tc, [Group], ID_thanh_phan_thi, ID_hinh_thuc, So_tin_chi, So_phut_thi, ID_nguon_du_lieu) VALUES (" & dot & ", 990121, " & loptc & ", 1, 0, 0, 3, 90, 0)" & vbCrLf &
-                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", N'990121', 5, 0)")
+                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", N'990121', 5, 0)" & vbCrLf &
+                        "INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & loptc & ", 1, 0, 3, '" & year & "-09-01', '" & year & "-12-18')")
         Dim groups = Function() Connect.SelectTable("SELECT [Group] FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & " ORDER BY [Group]").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray()
         Try
             Using frm As New lorlaVia_DotThiTheoKy()
@@ -429,6 +430,9 @@ Public Class ExamSetupTests
                         Assert.Equal({1, 2}, groups())
                         Dim added = Enumerable.Range(0, v.RowCount).First(Function(h) CInt(v.GetRowCellValue(h, "Group")) = 2)
                         v.SetRowCellValue(added, "Chon", True)
+                        ' the ticked version shows its class's last teaching day
+                        d.btnLoadNgayKetThuc_.PerformClick()
+                        Assert.Equal(New Date(year, 12, 18), CDate(v.GetRowCellValue(added, "Ngay_ket_thuc")))
                         d.btnNhapMaDe.PerformClick()
                         d.btnCapNhat.PerformClick()
                         Assert.Equal({1, 5}, groups())
@@ -441,7 +445,7 @@ Public Class ExamSetupTests
         Finally
             Connect.Execute("DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
                             "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM dmMonHoc WHERE ID_mon = 990121" & vbCrLf &
-                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc)
+                            "DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf & "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc)
         End Try
     End Sub
     ' The template of the period's exam sessions, one column per unit, is exported; the numbers typed in it are imported.
@@ -592,6 +596,26 @@ Public Class ExamSetupTests
                 IO.File.Delete(IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls"))
             Next
             RemoveChia(k)
+        End Try
+    End Sub
+    ' A period made by another lecturer, who has not given the user access, is listed only when all periods are shown.
+    <Fact>
+    Public Sub DotThiTheoKy_ListsOtherLecturersPeriodsOnlyWhenAllAreShown()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi, ID_cb_tao, ID_cb_pham_vi) VALUES (2, N'" & year & "-" & (year + 1) & "', N'9', 1, N'KHAC-CB', N'KHAC-CB')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DotThiTheoKy()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                Dim listed = Function() Enumerable.Range(0, frm.grvDanhSach.RowCount).Select(Function(h) CInt(frm.grvDanhSach.GetRowCellValue(h, "ID_dot_thi"))).ToList()
+                Assert.DoesNotContain(dot, listed())
+                frm.chkHienThiTatCa.Checked = True
+                Assert.Contains(dot, listed())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot)
         End Try
     End Sub
 End Class
