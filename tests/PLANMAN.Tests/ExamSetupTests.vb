@@ -618,4 +618,28 @@ Public Class ExamSetupTests
             Connect.Execute("DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot)
         End Try
     End Sub
+    ' One room per credit class of the ticked subject, holding that class's students numbered in name order.
+    <Fact>
+    Public Sub ChiaSoLuongPhong_MakesOneRoomPerCreditClassOfTheTickedSubject()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenChia(year, k(0))
+                frm.grvDanhSach.SetRowCellValue(0, "Chon", True)
+                DirectoryScreenTests.Steps(Sub()
+                                               frm.btnChiaTheoSoLuongLopTinChi.PerformClick()
+                                               ' the rooms are filled after an awaited step; the period's plan counts them at the end
+                                               Dim until = Date.Now.AddSeconds(20)
+                                               While Connect.SelectTable("SELECT * FROM TCT_DotThi_DuKienMoPhong WHERE So_luong_phong = 1 AND ID_dot_thi = " & k(0)).Rows.Count = 0 AndAlso Date.Now < until
+                                                   Application.DoEvents()
+                                               End While
+                                           End Sub, "Yes,OK")
+            End Using
+            Dim placed = Connect.SelectTable("SELECT p.Ten_phong, p.Si_so, s.Ma_sv, t.SBD FROM TCT_DotThi_ThiSinh t JOIN TCT_DotThi_Phong p ON p.ID_dot_thi_phong = t.ID_dot_thi_phong JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE p.ID_dot_thi = " & k(0) & " ORDER BY t.SBD")
+            Assert.Equal({"P 1/3 CP-SV1:001", "P 1/3 CP-SV2:002", "P 1/3 CP-SV3:003"}, placed.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "/" & r(1) & " " & r(2) & ":" & r(3)).ToArray())
+        Finally
+            RemoveChia(k)
+        End Try
+    End Sub
 End Class
