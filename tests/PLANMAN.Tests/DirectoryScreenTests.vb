@@ -512,4 +512,56 @@ Public Class DirectoryScreenTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' A student's registration deleted from the plan screen frees its place, and the history shows it before and after.
+    <Fact>
+    Public Sub TheoKeHoach_DeletesTheStudentsRegistration_AndShowsItsHistory()
+        Dim year As Integer = Date.Now.Year + 5
+        Dim namHoc = year & "-" & (year + 1)
+        Dim he = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'XK-Hệ')")
+        Dim khoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'XK-Khoa')")
+        Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'XK-CN')")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Tinh_chat, Ra_truong) VALUES (N'XK-Lớp', " & he & ", " & khoa & ", 2099, " & cn & ", 99902, 0, 0)")
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'XK-SV1', N'XK1', N'Sinh viên xoá')" & vbCrLf &
+                        "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai, ID_dt_sv) VALUES (N'XK-SV1', " & lop & ", 0, 99902)")
+        Dim kh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '" & year & "-09-01', '" & year & "-12-31')")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990161, N'XK-M', N'Môn xoá đăng ký')" & vbCrLf &
+                        "INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (99902, 990161, 1, 3)")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & ky & ", 990161, 3, N'XK-M')")
+        Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & montc & ", 0, 0, 0, 0, 0)")
+        Dim ltc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_max, Cho_trong, ID_lops) VALUES (" & montc & ", N'XK-L1', 1, 0, 0, 0, 40, 39, N'" & lop & "')")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Ca_hoc, Tu_ngay, Den_ngay) VALUES (" & ltc & ", 0, 0, 3, 0, '" & year & "-09-01', '" & year & "-12-31')" & vbCrLf &
+                        "INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Rut_bot_hoc_phan, Duyet) VALUES (N'XK-SV1', " & ltc & ", 0, 0, 1)")
+        Dim history = Function(d As lorlaVia_DanhSachLopHocPhan_TinChi_Log) {CType(d.Controls(0), SplitContainer).Panel1, CType(d.Controls(0), SplitContainer).Panel2}.Select(Function(p) CType(CType(p.Controls(0), DataGridView).DataSource, DataTable).Rows.Count).ToArray()
+        Dim before As Integer() = Nothing, after As Integer() = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = year
+                frm.cmbHocKy.SelectedValue = 1
+                frm.luDot.EditValue = ky
+                frm.txtMa_sv.Text = "XK1"
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.txtMa_sv, {New KeyEventArgs(Keys.Enter)})
+                Steps(Sub() frm.btnLichSu.PerformClick(), "", Sub(d As lorlaVia_DanhSachLopHocPhan_TinChi_Log) before = history(d))
+                frm.bgrvDanhSach.FocusedRowHandle = 0
+                Dim seen = Steps(Sub() CatalogueScreenTests.PressCell(frm.bgrvDanhSach, frm.colXoa), "Yes")
+                Assert.Contains(seen, Function(x) x.Contains("Xóa Đăng kí lớp học phần cho sinh viên thành công"))
+                Steps(Sub() frm.btnLichSu.PerformClick(), "", Sub(d As lorlaVia_DanhSachLopHocPhan_TinChi_Log) after = history(d))
+            End Using
+            ' registrations, then log lines: the registration is gone and its deletion logged
+            Assert.Equal({1, 0}, before)
+            Assert.Equal({0, 1}, after)
+            Assert.Equal(40, CInt(Connect.ExecuteScalar("SELECT Cho_trong FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc)))
+        Finally
+            Connect.Execute("DELETE FROM Log_DangKy_TC WHERE ID_sv = N'XK-SV1'" & vbCrLf & "DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'XK-SV1'" & vbCrLf &
+                            "DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ltc & vbCrLf & "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc & vbCrLf &
+                            "DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & montc & vbCrLf & "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc & vbCrLf &
+                            "DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 99902" & vbCrLf & "DELETE FROM dmMonHoc WHERE ID_mon = 990161" & vbCrLf &
+                            "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky & vbCrLf & "DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh & vbCrLf &
+                            "DELETE FROM STU_DanhSach WHERE ID_sv = N'XK-SV1'" & vbCrLf & "DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'XK-SV1'" & vbCrLf &
+                            "DELETE FROM STU_Lop WHERE ID_lop = " & lop & vbCrLf & "DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn & vbCrLf &
+                            "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
+        End Try
+    End Sub
 End Class
