@@ -4,7 +4,7 @@ Imports PLANMAN
 
 ' The reports the exam schedule by round (lorlaVia_XepLichThiTheoDot) prints: each print bar item shows its
 ' report with the room, subject, supervisors and candidate of a round made here; and the registration reports of
-' the many-students registration, the registration statistics by class and the retake summary.
+' the many-students registration, the registration statistics by class and the retake summary; the registration forecast's jobs.
 <Collection("Program")>
 Public Class ExamScheduleReportTests
     Private Shared ReadOnly Year As Integer = Date.Now.Year + 4
@@ -408,5 +408,84 @@ Public Class ExamScheduleReportTests
             DeleteRegistrations(k)
             IO.File.Delete(file)
         End Try
+    End Sub
+
+    ''' <summary>The forecast screen for the intake of last year (class SL-LOP, two students, and class SL-LOP2, programme subject SL-M of its
+    ''' third term, a school-wide one), term 1 of this year; runs the body, removes the data.</summary>
+    Private Shared Sub WithForecast(body As Action(Of lorlaVia_ThongKeDangKy_SoLieuDuBao, Integer))
+        Dim khoaHoc = Date.Today.Year - 1
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'SL-Hệ')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'SL-Khoa')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa, ID_dt, Ra_truong) VALUES (N'SL-LOP', " & idHe & ", " & idKhoa & ", " & khoaHoc & ", N'" & khoaHoc & "-" & (khoaHoc + 4) & "', 99903, 0)")
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_dt, Ra_truong) VALUES (N'SL-LOP2', " & idHe & ", " & idKhoa & ", " & khoaHoc & ", 99903, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M', N'Môn dự báo')")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh, Kien_thuc) VALUES (99903, " & idMon & ", 3, 3, 1)")
+        For Each sv In {"SL1", "SL2"}
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & sv & "', N'" & sv & "', N'Sinh viên " & sv & "')")
+            Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & idLop & ", 0)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDangKy_SoLieuDuBao()
+                frm.Show()
+                Using m As New ModalForms()
+                    frm.cmbID_he.SelectedValue = idHe
+                    frm.cmbHoc_ky.SelectedValue = 1
+                    frm.cmbNam_hoc.SelectedValue = Date.Today.Year & "-" & (Date.Today.Year + 1)
+                    frm.cmbKhoa_hoc1.SelectedValue = khoaHoc
+                    Assert.Empty(m.Seen)
+                End Using
+                body(frm, idMon)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv IN (N'SL1', N'SL2')")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 99903")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+        End Try
+    End Sub
+
+    ''' <summary>Presses a statistics button and returns the subject rows the grid shows.</summary>
+    Private Shared Function Forecast(button As Button) As DataRow()
+        Using m As New ModalForms()
+            button.PerformClick()
+            Assert.Contains("Thông báo: Đã thống kê xong số liệu", m.Seen)
+        End Using
+        Dim ds = CType(button.FindForm(), lorlaVia_ThongKeDangKy_SoLieuDuBao).grcHocPhan.DataSource
+        Return If(TryCast(ds, DataView), CType(ds, DataTable).DefaultView).Cast(Of DataRowView)().Select(Function(v) v.Row).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SoLieuDuBao_ThongKe1_CountsTheIntakesStudentsForTheTermsSchoolWideSubjects()
+        WithForecast(Sub(frm, idMon)
+                         Dim r = Forecast(frm.cmdThongKe1).Single()
+                         Assert.Equal({"SL-M", "2", "0", "2"}, {r("Ky_hieu").ToString(), r("so_sv").ToString(), r("Hoc_lai").ToString(), r("Tong").ToString()})
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SoLieuDuBao_ThongKe2_CountsTheIntakesStudentsForThisYearsTerm()
+        WithForecast(Sub(frm, idMon) Assert.Equal("2", Forecast(frm.cmdThongKe2).Single(Function(r) CInt(r("ID_mon")) = idMon)("so_sv").ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub SoLieuDuBao_Export_SavesTheListedSubjects()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "sl-du-bao.xlsx")
+        IO.File.Delete(file)
+        WithForecast(Sub(frm, idMon)
+                         Forecast(frm.cmdThongKe1)
+                         Using m As New ModalForms(Sub(f) SaveAs(file, f))
+                             frm.cmdExport.PerformClick()
+                         End Using
+                         Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                             Dim cells = pkg.Workbook.Worksheets.First().Cells.Select(Function(c) c.Text).ToList()
+                             Assert.Contains("THỐNG KÊ SỐ LIỆU DỰ BÁO SINH VIÊN ĐĂNG KÝ", cells)
+                             Assert.Contains("Môn dự báo", cells)
+                         End Using
+                     End Sub)
+        IO.File.Delete(file)
     End Sub
 End Class

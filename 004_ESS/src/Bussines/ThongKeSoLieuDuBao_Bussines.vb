@@ -31,7 +31,7 @@ Namespace ESS.Bussines
         Private Shared Function Core(ps() As SqlParameter, Optional byKhoa As Boolean = False) As DataTable
             Dim main As DataTable = Q(Counts("", "c.ID_dt", byKhoa), ps.Select(Function(x) New SqlParameter(x.ParameterName, x.Value)).ToArray)
             Dim n2 As DataTable = Q(Counts("_n2", "ds.ToChuyenNganh", byKhoa), ps.Select(Function(x) New SqlParameter(x.ParameterName, x.Value)).ToArray)
-            Dim info As DataTable = Q("SELECT ct.ID_dt, ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh AS so_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Ky_thu, " &
+            Dim info As DataTable = Q("SELECT ct.ID_dt, ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh AS so_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Ky_thu, ct.Kien_thuc, " &
                                       "CASE WHEN ct.Mon_nganh = 1 THEN 'X' ELSE '' END AS Mon_nganh FROM PLAN_ChuongTrinhDaoTaoChiTiet ct JOIN dmMonHoc dm ON dm.ID_mon = ct.ID_mon")
             Dim res As DataTable = info.Clone
             For Each c As DataColumn In main.Columns
@@ -129,7 +129,7 @@ Namespace ESS.Bussines
             Return Q("SELECT ds.ID_sv, c.ID_lop, c.Khoa_hoc, d.ID_mon, MAX(t.TBCMH) AS Diem, CASE WHEN MAX(t.TBCMH) < 4 THEN 1 ELSE 0 END AS Hoc_lai, " &
                      "CASE WHEN MAX(t.TBCMH) >= 4 AND MAX(t.TBCMH) < @ng THEN 1 ELSE 0 END AS Cai_thien FROM STU_DanhSach ds JOIN STU_Lop c ON c.ID_lop = ds.ID_lop " &
                      "JOIN MARK_Diem_TC d ON d.ID_sv = ds.ID_sv JOIN MARK_DiemThi_TC t ON t.ID_diem = d.ID_diem WHERE ds.Trang_thai = 0 AND c.ID_he = @he AND c.Khoa_hoc BETWEEN @a AND @b" &
-                     If(String.IsNullOrWhiteSpace(sSQL), "", " AND (" & sSQL & ")") & " GROUP BY ds.ID_sv, c.ID_lop, c.Khoa_hoc, d.ID_mon",
+                     If(String.IsNullOrWhiteSpace(sSQL), "", " AND c.ID_lop IN (" & sSQL & ")") & " GROUP BY ds.ID_sv, c.ID_lop, c.Khoa_hoc, d.ID_mon",
                      P("@ng", Nguong), P("@he", N(ID_he)), P("@a", N(Khoa_hoc1)), P("@b", If(N(Khoa_hoc2) = 0, 9999, N(Khoa_hoc2))))
         End Function
 
