@@ -283,4 +283,27 @@ Public Class CreditTimetableReportTests
     End Sub
 
 
+
+    <Fact>
+    Public Sub XepTheoDanhSach_OpensTheManualSchedulerOnThePeriodsSessions()
+        Dim ids As Integer() = Nothing, tc As Integer() = Nothing, gv As String = Nothing
+        Dim d = MakeData(ids, tc, gv)
+        Dim rows As New List(Of String)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f)
+                                                                                  Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieuThuCong)
+                                                                                  If x Is Nothing Then Return False
+                                                                                  Dim v = x.grvSuKien
+                                                                                  rows.AddRange(Enumerable.Range(0, v.RowCount).Select(Function(h) String.Join(" ", {"Ten_lop_tc", "Thu", "Tiet", "So_phong", "Ho_ten"}.Select(Function(c) v.GetRowCellValue(h, c)))))
+                                                                                  Return False
+                                                                              End Function)
+                frm.btnXepList.PerformClick()
+                Assert.Equal({"Xếp lịch thủ công: "}, answer.Seen)
+            End Using
+            Assert.Equal({"TKB-TC.1 3 1-3 P-TKB Nguyễn Văn Giảng"}, rows)
+        Finally
+            DropData(ids, tc, gv, d)
+        End Try
+    End Sub
 End Class

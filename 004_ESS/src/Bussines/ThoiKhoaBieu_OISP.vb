@@ -95,7 +95,7 @@ Namespace ESS.Bussines
             mKhTuan = New KeHoachTuan_BLL()
             bllSuKienTinChi = New SuKien_TinChi_OISP()
             bllPhongHoc = New PhongHoc_List()
-            dtGioHoc = Q("SELECT Tiet, Ca, Gio_bat_dau, Gio_ket_thuc FROM dmGioHoc ORDER BY Tiet")
+            dtGioHoc = Q("SELECT g.Tiet, g.Ca, g.Gio_bat_dau, g.Gio_ket_thuc, c.Ten_ca FROM dmGioHoc g LEFT JOIN dmCaHoc c ON c.Ca = g.Ca ORDER BY g.Tiet")
         End Sub
 
         Public Sub New(Ky_dang_ky As Integer, Tu_tuan As Integer, Den_tuan As Integer)
@@ -135,7 +135,7 @@ Namespace ESS.Bussines
             mKhTuan = New KeHoachTuan_BLL(Tu_nam, Den_nam, Tu_tuan, If(Den_tuan = 0, 99, Den_tuan))
             bllSuKienTinChi = New SuKien_TinChi_OISP(Ky_dang_ky, mKhTuan)
             bllPhongHoc = New PhongHoc_List()
-            dtGioHoc = Q("SELECT Tiet, Ca, Gio_bat_dau, Gio_ket_thuc FROM dmGioHoc ORDER BY Tiet")
+            dtGioHoc = Q("SELECT g.Tiet, g.Ca, g.Gio_bat_dau, g.Gio_ket_thuc, c.Ten_ca FROM dmGioHoc g LEFT JOIN dmCaHoc c ON c.Ca = g.Ca ORDER BY g.Tiet")
             LoadLopTinChi()
         End Sub
 
