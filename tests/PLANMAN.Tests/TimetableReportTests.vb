@@ -351,6 +351,40 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
+    Public Sub ThoiKhoaBieuTheoDot_FindsTheClassesOfASubjectByTheStartOfItsCode()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'ZZ-TIM', N'Môn tìm')")
+        Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon) VALUES (" & tc(0) & ", " & mon & ")")
+        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & mtc & ", N'ZZ-TIM.1', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
+                                                                  If o Is Nothing Then Return False
+                                                                  o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030 : o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
+                                                                  Return True
+                                                              End Function)
+                    frm.cmdMo.PerformClick()
+                End Using
+                Dim classes = Function() Enumerable.Range(frm.fg.Rows.Fixed, frm.fg.Rows.Count - frm.fg.Rows.Fixed).Select(Function(i) CStr(frm.fg(i, "Ten_lop_tc"))).ToArray()
+                Assert.Equal(2, classes().Length)
+                frm.txtSearch.Text = "zz"
+                frm.btnSearch.PerformClick()
+                Assert.Equal({"ZZ-TIM.1"}, classes())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & mtc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub XepLichTheoPhong_PrintsTheFreeRoomsOfEachFloorInTheDatesAndPeriodsTyped()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
