@@ -252,6 +252,22 @@ Public Class TimetableReportTests
         End Try
     End Sub
 
+    ' Opens the timetable by period (menu 202) on registration period ky of term 1, 2030-2031.
+    Private Shared Function OpenPeriod(ky As Integer) As lorlaVia_ThoiKhoaBieuMain
+        Assert.True(Program.SignIn("admin"))
+        Dim frm As New lorlaVia_ThoiKhoaBieuMain()
+        frm.Show()
+        Using answer As New TimetableGridTests.Modals(Function(f)
+                                                          Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
+                                                          If o Is Nothing Then Return False
+                                                          o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030 : o.cmbKy_dang_ky.SelectedValue = ky : o.cmdOpen.PerformClick()
+                                                          Return True
+                                                      End Function)
+            frm.cmdMo.PerformClick()
+        End Using
+        Return frm
+    End Function
+
     <Fact>
     Public Sub ThoiKhoaBieuTheoDot_PrintsTheFacultysOrTheSchoolsClassesWithoutTheirKeyColumns()
         Dim ids = TimetableGridTests.MakePlan(2030)
@@ -261,18 +277,7 @@ Public Class TimetableReportTests
         Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE ID_mon = " & tc(1))
         Dim tieuDe = Ins("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_Ten_truong) VALUES (N'TRƯỜNG IN')")
         Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_ThoiKhoaBieuMain()
-                frm.Show()
-                Using answer As New TimetableGridTests.Modals(Function(f)
-                                                                  Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
-                                                                  If o Is Nothing Then Return False
-                                                                  o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030
-                                                                  o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
-                                                                  Return True
-                                                              End Function)
-                    frm.cmdMo.PerformClick()
-                End Using
+            Using frm = OpenPeriod(tc(0))
                 ' the faculty's timetable, then the whole school's (no faculty chosen), which adds the managing faculty
                 For Each k In {khoa, -1}
                     If k > 0 Then frm.cmbID_Khoa_quan_ly.SelectedValue = k Else frm.cmbID_Khoa_quan_ly.SelectedIndex = -1
@@ -293,25 +298,16 @@ Public Class TimetableReportTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
     <Fact>
     Public Sub ThoiKhoaBieuTheoDot_PlacesThePeriodsUnplacedSessionsAutomatically()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
         Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Thu = -1, Tiet = -1 WHERE ID_lop_tc = " & tc(3))
         Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_ThoiKhoaBieuMain()
-                frm.Show()
-                Using answer As New TimetableGridTests.Modals(Function(f)
-                                                                  Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
-                                                                  If o Is Nothing Then Return False
-                                                                  o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030 : o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
-                                                                  Return True
-                                                              End Function)
-                    frm.cmdMo.PerformClick()
-                    frm.XếpThờiKhóaBiểuLớpTínChỉTựĐộngToolStripMenuItem.PerformClick()
-                    Assert.Contains(answer.Seen, Function(x) x.Contains("Xếp tự động hoàn thành"))
-                End Using
+            Using frm = OpenPeriod(tc(0)), answer As New TimetableGridTests.Modals()
+                frm.XếpThờiKhóaBiểuLớpTínChỉTựĐộngToolStripMenuItem.PerformClick()
+                Assert.Contains(answer.Seen, Function(x) x.Contains("Xếp tự động hoàn thành"))
                 Dim fg = frm.fg
                 Assert.Equal("Thứ 2(T1-3)", fg(Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CInt(fg(i, "ID_lop_tc")) = tc(3)), "Thoi_gian"))
             End Using
@@ -330,17 +326,7 @@ Public Class TimetableReportTests
         Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))
         Connect.Execute("UPDATE PLAN_LopTinChi_TC SET So_tiet_tuan = 5, Tu_ngay = '2030-09-03', Den_ngay = '2030-09-16' WHERE ID_lop_tc = " & tc(3))
         Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_ThoiKhoaBieuMain()
-                frm.Show()
-                Using answer As New TimetableGridTests.Modals(Function(f)
-                                                                  Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
-                                                                  If o Is Nothing Then Return False
-                                                                  o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030 : o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
-                                                                  Return True
-                                                              End Function)
-                    frm.cmdMo.PerformClick()
-                End Using
+            Using frm = OpenPeriod(tc(0))
                 frm.btnTaoSK.PerformClick()
             End Using
             Assert.Equal({"-1.-1.2.03/09/2030", "-1.-1.3.03/09/2030"}, Connect.SelectTable("SELECT Thu, Tiet, So_tiet, Tu_ngay FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY ID").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "." & r(1) & "." & r(2) & "." & CDate(r(3)).ToString("dd/MM/yyyy")))
@@ -358,17 +344,7 @@ Public Class TimetableReportTests
         Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon) VALUES (" & tc(0) & ", " & mon & ")")
         Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & mtc & ", N'ZZ-TIM.1', 0)")
         Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_ThoiKhoaBieuMain()
-                frm.Show()
-                Using answer As New TimetableGridTests.Modals(Function(f)
-                                                                  Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
-                                                                  If o Is Nothing Then Return False
-                                                                  o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030 : o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
-                                                                  Return True
-                                                              End Function)
-                    frm.cmdMo.PerformClick()
-                End Using
+            Using frm = OpenPeriod(tc(0))
                 Dim classes = Function() Enumerable.Range(frm.fg.Rows.Fixed, frm.fg.Rows.Count - frm.fg.Rows.Fixed).Select(Function(i) CStr(frm.fg(i, "Ten_lop_tc"))).ToArray()
                 Assert.Equal(2, classes().Length)
                 frm.txtSearch.Text = "zz"
@@ -379,6 +355,26 @@ Public Class TimetableReportTests
             Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc)
             Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & mtc)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThoiKhoaBieuTheoDot_NamesTheClassesGroupByTheCohortAndMajorOfItsPrograms()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim cn = Ins("INSERT INTO dmChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (N'CN-NH', N'Chuyên ngành nhóm')")
+        Dim dt = Ins("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_chuyen_nganh, Khoa_hoc) VALUES (" & cn & ", 2030)")
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_dts = N'" & dt & "' WHERE ID_lop_tc = " & tc(3))
+        Try
+            Using frm = OpenPeriod(tc(0))
+                frm.cmdTaoNhom.PerformClick()
+            End Using
+            Assert.Equal("2030-CN-NH", Connect.ExecuteScalar("SELECT Nhom_nganh FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc(3)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
             TimetableScreenTests.DropCreditClass(tc)
             TimetableGridTests.DropPlan(ids)
         End Try
