@@ -206,32 +206,42 @@ Public Class ClassOpeningReportTests
         End Try
     End Sub
 
-    ' The class window withdraws approval, approves and cancels (with the reason typed) the ticked students' registrations.
+    ' The class window deletes, withdraws approval of, approves and cancels (with the reason typed) the ticked students' registrations.
     <Fact>
     Public Sub XepThoiKhoaBieuDonGian_ClassWindowApprovesAndCancelsTheTickedStudents()
         Dim d = Make()
+        Const sv2 As String = "00000000-0000-0000-0000-00000000f0a2"
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & sv2 & "', N'SV-F2', N'Trần Thị Hai')")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'" & sv2 & "', " & d(1)(3) & ", 1, 0, 0, 0)")
         Dim states As New List(Of String)
         Try
             ClassWindow(d, Sub(w)
+                               w.grvDanhSach.SetRowCellValue(1, "Chon", True)
+                               w.btnXoaNhieuSinhVien.PerformClick()
+                               states.Add(CStr(Connect.ExecuteScalar("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & sv2 & "'")))
                                For Each b In {w.mnHuyDuyet, w.mnDuyet, w.mnHuyDangKy}
                                    w.grvDanhSach.SetRowCellValue(0, "Chon", True)
                                    b.PerformClick()
                                    states.Add(String.Join(":", Connect.SelectTable("SELECT Duyet, Huy_dang_ky, Ly_do FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & Sv & "'").Rows(0).ItemArray))
                                Next
                            End Sub)
-            Assert.Equal({"False:False:", "True:False:", "True:True:Mã cb:admin hủy do ...."}, states)
+            Assert.Equal({"0", "False:False:", "True:False:", "True:True:Mã cb:admin hủy do ...."}, states)
         Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & sv2 & "'")
+            Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'" & sv2 & "'")
             Drop(d)
         End Try
     End Sub
 
     ' Opens the simple timetable on the fixture's period and level, opens its class window on the class (Xem thông tin lớp tín chỉ),
-    ' runs act in it (a typed-text box is confirmed as it is); returns the dialogs seen.
+    ' runs act in it (questions are answered Yes, a typed-text box is confirmed as it is); returns the dialogs seen.
     Private Shared Function ClassWindow(d As Integer()(), act As Action(Of frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien)) As List(Of String)
         Assert.True(Program.SignIn("admin"))
         Using answer As New TimetableGridTests.Modals(Function(f)
                                                           Dim w = TryCast(f, frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien)
-                                                          If w Is Nothing Then Return SaveTo("")(f)
+                                                          Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "Yes")
+                                                          If yes IsNot Nothing Then yes.PerformClick()
+                                                          If w Is Nothing Then Return yes IsNot Nothing OrElse SaveTo("")(f)
                                                           act(w)
                                                           Return False
                                                       End Function), frm As New frmXepThoiKhoaBieu_DonGian()
