@@ -252,6 +252,33 @@ Public Class TimetableReportTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_SavesTheNumberOfLecturersOfEachSubjectOfTheTerm()
+        OnWeekWithSession(
+            Sub(frm)
+                Dim shown As New List(Of String)
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim o = TryCast(f, frmMonGiaoVien)
+                                                                  If o Is Nothing Then Return False
+                                                                  Dim row = o.grdLop.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Ky_hieu").Value) = "TKB-R1")
+                                                                  shown.Add(Convert.ToString(row.Cells("So_giao_vien").Value))
+                                                                  row.Cells("So_giao_vien").Value = 2
+                                                                  o.cmdSave.PerformClick()
+                                                                  o.Close()
+                                                                  Return True
+                                                              End Function)
+                    frm.cmdSoLuong_GiangVien.PerformClick()
+                    frm.cmdSoLuong_GiangVien.PerformClick()
+                End Using
+                Try
+                    Assert.Equal({"", "2"}, shown)
+                    Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT So_giao_vien FROM PLAN_MonGiaoVien WHERE Hoc_ky = 1 AND Nam_hoc = N'2091-2092'")))
+                Finally
+                    Connect.Execute("DELETE FROM PLAN_MonGiaoVien WHERE Nam_hoc = N'2091-2092'")
+                End Try
+            End Sub)
+    End Sub
+
     ' Opens the timetable by period (menu 202) on registration period ky of term 1, 2030-2031.
     Private Shared Function OpenPeriod(ky As Integer) As lorlaVia_ThoiKhoaBieuMain
         Assert.True(Program.SignIn("admin"))

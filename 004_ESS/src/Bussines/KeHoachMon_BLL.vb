@@ -86,7 +86,7 @@ Namespace ESS.Bussines
         End Function
 
         Public Function Load_MonGiaoVien(Hoc_ky As Integer, Nam_hoc As String) As DataTable
-            Return Q("SELECT ID_mon, So_giao_vien FROM PLAN_MonGiaoVien WHERE Hoc_ky = @hk AND Nam_hoc = @nh", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")))
+            Return Q("SELECT ID_mon, So_giao_vien AS So_luong FROM PLAN_MonGiaoVien WHERE Hoc_ky = @hk AND Nam_hoc = @nh", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")))
         End Function
 
         Public Function CheckExist_MonGiaoVien(ID_mon As Integer) As Boolean
