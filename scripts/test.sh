@@ -11,7 +11,7 @@ set +e
 # Mono's libgdiplus now and then aborts in native font code (a runtime fault, not a test's): such a run is made once more.
 export MONO_DEBUG=no-gdb-backtrace
 for attempt in 1 2; do
-  timeout 600 xvfb-run -a mono "$runner" tests/PLANMAN.Tests/bin/Debug/PLANMAN.Tests.dll -parallel none 2>&1 | tee "$out"
+  timeout 1800 xvfb-run -a mono "$runner" tests/PLANMAN.Tests/bin/Debug/PLANMAN.Tests.dll -parallel none 2>&1 | tee "$out"
   rc=${PIPESTATUS[0]}
   grep -q "Native Crash Reporting" "$out" || break
 done

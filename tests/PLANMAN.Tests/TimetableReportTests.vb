@@ -304,7 +304,7 @@ Public Class TimetableReportTests
         Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE ID_mon = " & tc(1))
         Dim tieuDe = Ins("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_Ten_truong) VALUES (N'TRƯỜNG IN')")
         Try
-            Using frm = OpenPeriod(tc(0))
+            Using frm = OpenPeriod(tc(0)), answer As New TimetableGridTests.Modals()
                 ' the faculty's timetable, then the whole school's (no faculty chosen), which adds the managing faculty
                 For Each k In {khoa, -1}
                     If k > 0 Then frm.cmbID_Khoa_quan_ly.SelectedValue = k Else frm.cmbID_Khoa_quan_ly.SelectedIndex = -1
