@@ -222,7 +222,7 @@ Public Class KeHoachPrintTests
         End Try
     End Sub
 
-    ' The year plan opened through its dialog on a class of a level with a symbol in the second week.
+    ' The year plan opened through its dialog on a class of a level with a symbol in the second week; that class is ticked.
     Private Shared Function OpenYearPlan(plan As Integer(), seen As List(Of String)) As frmLapKeHoachNamList_New
         Dim frm As New frmLapKeHoachNamList_New()
         frm.Show()
@@ -233,6 +233,8 @@ Public Class KeHoachPrintTests
                                                End Sub)
             frm.btnMoKeHoach.PerformClick()
         End Using
+        Dim view = frm.grvDanhSach
+        view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KN-LOP1"), "Chon", True)
         Return frm
     End Function
 
