@@ -38,7 +38,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 If mdlMsg.Thongbao("Bạn có muốn xoá nhóm tín chỉ này không ?", MsgBoxStyle.Critical +
                                        MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes _
                  Then
-                    clsMonTC.Xoa_ESSLopTinChi(grvLopTinChiLT_List.GetFocusedDataRow().Item("ID_lop_tc"))
+                    clsMonTC.Xoa_ESSLopTinChi(grvLopTinChiTH_List.GetFocusedDataRow().Item("ID_lop_tc"))
                     Me.cmbKy_dang_ky_SelectedIndexChanged(sender, e)
                     mdlMsg.Thongbao("Xoá thành công lớp tín chỉ !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End If

@@ -300,7 +300,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
             Dim mCommand As String = "SELECT * FROM PLAN_SukiensTinChi_TC"
             Dim tb As DataTable = clsChung.LoadDanhMuc(mCommand)
             For i As Integer = 0 To tb.Rows.Count - 1
-                ' Deletes every other row that has this row's ID_lop_tc, room, session, day, start
+                ' Deletes every later row (higher ID) that has this row's ID_lop_tc, room, session, day, start
                 ' period and length. Rows are read from the snapshot loaded above, not re-read
                 ' after each delete.
                 mCommand = "DELETE PLAN_SukiensTinChi_TC WHERE ID_lop_tc=" & tb.Rows(i)("ID_lop_tc") & _
@@ -309,8 +309,11 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                                 " AND Thu=" & tb.Rows(i)("Thu") & _
                                 " AND Tiet=" & tb.Rows(i)("Tiet") & _
                                 " AND So_tiet=" & tb.Rows(i)("So_tiet") & _
-                                " AND ID<>" & tb.Rows(i)("ID")
-                clsChung.Execute(mCommand)
+                                " AND ID>" & tb.Rows(i)("ID")
+                Try
+                    clsChung.Execute(mCommand)
+                Catch ' a session with no room, day or period has nothing to match: the next one is tidied
+                End Try
             Next
         Catch
         End Try
