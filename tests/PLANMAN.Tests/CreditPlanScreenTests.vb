@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Windows.Forms
 Imports Xunit
 Imports ESSConnect
 Imports PLANMAN
@@ -15,9 +16,10 @@ Public Class CreditPlanScreenTests
         Return CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM " & sql))
     End Function
 
-    Private Shared Sub Run(job As Action(Of lorlaVia_LopHocPhanTinChi_DanhSach, Dictionary(Of String, Integer)), Optional button As String = "Yes")
+    Private Shared Sub Run(job As Action(Of lorlaVia_LopHocPhanTinChi_DanhSach, Dictionary(Of String, Integer)), Optional button As String = "Yes", Optional sql As String = "")
         Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
         Try
+            If sql <> "" Then Connect.Execute(sql & k("skB"))
             Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach), answer As New Dialogs(button)
                 job(frm, k)
             End Using
@@ -73,5 +75,37 @@ Public Class CreditPlanScreenTests
                 Assert.Equal(1, Count("PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & k("B")))
                 Assert.Equal(1, Count("PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & k("A")))
             End Sub)
+    End Sub
+
+    ' The three timetable views of the period (by room, by lecturer, by credit class) open on its sessions.
+    <Fact>
+    Public Sub TimetableViews_ShowThePeriodsSessions()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TC-GV', N'TC-GV', N'TC Giảng viên', 1)")
+        Try
+            Run(Sub(frm, k)
+                ' The views open inside the program's main window (its default instance).
+                Dim forms = GetType(lorlaVia_Main).Assembly.GetType("PLANMAN.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+                Dim main = CType(forms.GetType().GetProperty("lorlaVia_Main").GetValue(forms), Form)
+                main.Show()
+                Dim cells = Function(fg As C1.Win.C1FlexGrid.C1FlexGrid) String.Join("|", From r In Enumerable.Range(0, fg.Rows.Count), c In Enumerable.Range(0, fg.Cols.Count) Select CStr(If(fg(r, c), "").ToString))
+                frm.XemTheoPhòngHọcToolStripMenuItem.PerformClick()
+                Using v = main.MdiChildren.OfType(Of lorlaVia_XemThoiKhoaBieuPhongHoc)().Single()
+                    Assert.Contains("TC-P1|", cells(v.fgPhong))
+                    Assert.Contains("TC-B - TC-P1 - TC Giảng viên", cells(v.fgPhong))
+                End Using
+                frm.XemTheoGiảngViênToolStripMenuItem.PerformClick()
+                Using v = main.MdiChildren.OfType(Of lorlaVia_XemThoiKhoaBieuGiaoVien)().Single()
+                    Assert.Contains("TC Giảng viên|", cells(v.fgGiaoVien))
+                    Assert.Contains("Thứ 3", cells(v.fgGiaoVien))
+                End Using
+                frm.XemTheoLớpHọcPhầnTínChỉToolStripMenuItem.PerformClick()
+                Using v = main.MdiChildren.OfType(Of lorlaVia_XemThoiKhoaBieuLopTinChi)().Single()
+                    Assert.Contains("TC-A1 - TC-P1" & vbLf, cells(v.fgLopTinChi))
+                End Using
+                main.Dispose()
+            End Sub, "OK", "UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'TC-GV' WHERE ID = ")
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'TC-GV'")
+        End Try
     End Sub
 End Class

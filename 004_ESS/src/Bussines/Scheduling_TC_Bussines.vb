@@ -382,15 +382,33 @@ Namespace ESS.Bussines
             Load()
         End Sub
 
-        ' ---- timetable tables: one row per session placed, with day, periods, room, lecturer ----
-        Private Function Tkb(pick As Func(Of DataRow, Boolean)) As DataTable
-            Dim dt As DataTable = Sessions(Function(r) pick(r))
-            For Each r As DataRow In dt.Select("Thu < 0")
-                r.Delete()
+        ' ---- timetable tables, as the timetable views lay them out: STT and the head columns, one row per room / lecturer / class
+        ' (key), then a column "<day>.<period>" (both from 0) for each period of the week up to the last one taken; a cell names
+        ' the session held then (class, room, lecturer), ending in vbLf for a practice group and in vbCr for a locked class ----
+        Private Function Tkb(pick As Func(Of DataRow, Boolean), key As String, ParamArray head As String()) As DataTable
+            Dim dt As DataTable = Sessions(Function(r) pick(r) AndAlso N(r("Thu"), -1) >= 0 AndAlso N(r("Tiet"), -1) >= 0)
+            Dim t As New DataTable
+            t.Columns.Add("STT", GetType(Integer))
+            For Each h In head : t.Columns.Add(h) : Next
+            Dim last As Integer = dt.Rows.Cast(Of DataRow).Select(Function(r) N(r("Tiet")) + N(r("So_tiet"))).DefaultIfEmpty(0).Max()
+            For d As Integer = 0 To 6
+                For p As Integer = 0 To last - 1 : t.Columns.Add(d & "." & p) : Next
             Next
-            dt.AcceptChanges()
-            dt.DefaultView.Sort = "Thu, Tiet"
-            Return dt.DefaultView.ToTable
+            For Each g In dt.Rows.Cast(Of DataRow).GroupBy(Function(r) Str(r(key))).OrderBy(Function(x) Str(x.First()(If(head(0) = "Ten_giaovien", "Ho_ten", head(0)))))
+                Dim row As DataRow = t.NewRow
+                row("STT") = t.Rows.Count + 1
+                For Each h In head : row(h) = Str(g.First()(If(h = "Ten_giaovien", "Ho_ten", h))) : Next
+                For Each r In g
+                    Dim txt As String = String.Join(" - ", {Str(r("Ten_lop_tc")), Str(r("Ten_phong")), Str(r("Ho_ten"))}.Where(Function(x) x <> "")) &
+                        If(N(r("isThuc_hanh")) <> 0, vbLf, "") & If(N(r("Lock_lop_tc")) <> 0, vbCr, "")
+                    For p As Integer = N(r("Tiet")) To N(r("Tiet")) + N(r("So_tiet")) - 1
+                        Dim c As String = N(r("Thu")) & "." & p
+                        If t.Columns.Contains(c) Then row(c) = If(IsDBNull(row(c)), "", row(c) & ", ") & txt
+                    Next
+                Next
+                t.Rows.Add(row)
+            Next
+            Return t
         End Function
 
         ' The period's credit classes as the class timetable screens lay them out, one row each: 15 key columns (hidden there),
@@ -454,7 +472,7 @@ Namespace ESS.Bussines
         End Function
 
         Public Function Baocao_TKB_Lop_TinChi(Optional filter As Object = Nothing) As DataTable
-            Return Tkb(MonFilter(filter))
+            Return Tkb(MonFilter(filter), "ID_lop_tc", "Ten_lop_tc", "Ten_mon", "Ky_hieu")
         End Function
 
         Public Function Baocao_Xep_TKB_Lop(Optional filter As Object = Nothing) As DataTable
@@ -462,22 +480,22 @@ Namespace ESS.Bussines
         End Function
 
         Public Function Baocao_TKB_phong() As DataTable
-            Return Tkb(Function(r) N(r("ID_phong")) > 0)
+            Return Tkb(Function(r) N(r("ID_phong")) > 0, "ID_phong", "Ten_phong")
         End Function
 
         Public Function Baocao_TKB_TheoPhong(ID_phong As Object) As DataTable
-            Return Tkb(Function(r) N(r("ID_phong")) = N(ID_phong))
+            Return Tkb(Function(r) N(r("ID_phong")) = N(ID_phong), "ID_phong", "Ten_phong")
         End Function
 
         ' Sessions in the rooms of a building.
         Public Function Baocao_TKB_Nha(ID_nha As Object) As DataTable
             Dim rooms As New HashSet(Of Integer)(Q("SELECT ID_phong FROM dmPhongHoc WHERE ID_nha = @n", P("@n", N(ID_nha))).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))))
-            Return Tkb(Function(r) rooms.Contains(N(r("ID_phong"))))
+            Return Tkb(Function(r) rooms.Contains(N(r("ID_phong"))), "ID_phong", "Ten_phong")
         End Function
 
         ' Sessions of one lecturer (Nothing = every session with a lecturer).
         Public Function Baocao_TKB_giaovien(ID_cb As Object) As DataTable
-            Return Tkb(Function(r) Str(r("ID_cb")) <> "" AndAlso (ID_cb Is Nothing OrElse Str(r("ID_cb")) = Str(ID_cb)))
+            Return Tkb(Function(r) Str(r("ID_cb")) <> "" AndAlso (ID_cb Is Nothing OrElse Str(r("ID_cb")) = Str(ID_cb)), "ID_cb", "Ten_giaovien")
         End Function
     End Class
 End Namespace
