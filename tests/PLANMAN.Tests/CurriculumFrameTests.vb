@@ -174,7 +174,7 @@ Public Class CurriculumFrameTests
     End Sub
 
     <Fact>
-    Public Sub MonChaCon_AChildDroppedOnItsParent_IsListedWithItsShare_AndDeleted()
+    Public Sub MonChaCon_AChildDroppedOnItsParent_IsListedWithItsShare_Edited_AndDeleted()
         Dim cha = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'CC-CHA', N'Môn cha', 4)")
         Dim con = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'CC-CON', N'Môn con', 2)")
         Try
@@ -197,6 +197,12 @@ Public Class CurriculumFrameTests
                 Assert.Equal("CC-CHA", view.GetRowCellValue(h, "Ky_hieu_mon_cha"))
                 Assert.Equal(50.0, CDbl(view.GetRowCellValue(h, "Ty_le")))
                 Assert.Equal(4.0, CDbl(view.GetRowCellValue(h, "So_tin_chi_mon_cha")))
+                ' The edit button opens the same dialog on the focused pair: a share changed there is saved.
+                Using m As New ModalForms(Sub(f) CType(f, lorlaVia_MonChaCon_Item).grvDanhSach.SetRowCellValue(0, "Ty_le", 60))
+                    PressCell(view, h, frm.GridColumn8)
+                End Using
+                h = RowOf(view, "Ky_hieu_mon_con", "CC-CON")
+                Assert.Equal(60.0, CDbl(view.GetRowCellValue(h, "Ty_le")))
                 Using m As New ModalForms(Nothing, "Yes")
                     PressCell(view, h, frm.GridColumn7)
                 End Using
