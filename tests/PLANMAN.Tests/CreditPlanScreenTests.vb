@@ -108,4 +108,41 @@ Public Class CreditPlanScreenTests
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'TC-GV'")
         End Try
     End Sub
+
+    ' (Menu 705, the notice screen:) a receiver's delete button removes that receiver, the notice's removes the notice with the rest.
+    <Fact>
+    Public Sub Notices_DeleteAReceiverThenTheNotice()
+        Assert.True(Program.SignIn("admin"))
+        Dim tb = CInt(Connect.ExecuteScalar("INSERT INTO Plan_ThongBao (Tieu_de, ID_cb_tao, Ngay_gui) VALUES (N'TB xoá thử', N'" & gobjUser.UserID & "', GETDATE()) SELECT @@IDENTITY"))
+        For Each id In {"TB-X1", "TB-X2"}
+            Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & id & "', N'" & id & "', N'Người nhận', 1)")
+            Connect.Execute("INSERT INTO Plan_ThongBao_NguoiNhan (ID_thong_bao, ID_cb_nhan, Ngay_nhan) VALUES (" & tb & ", N'" & id & "', GETDATE())")
+        Next
+        Dim press = Sub(v As DevExpress.XtraGrid.Views.Grid.GridView, c As DevExpress.XtraGrid.Columns.GridColumn, b As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+                        v.FocusedRowHandle = 0
+                        v.FocusedColumn = c
+                        v.ShowEditor()
+                        CType(v.ActiveEditor, DevExpress.XtraEditors.ButtonEdit).PerformButtonClick(b.Buttons(0))
+                    End Sub
+        Try
+            Using frm As New lorlaVia_QuanLyNotification(), answer As New Dialogs("Yes")
+                frm.Show()
+                Dim until As Date = Date.Now.AddSeconds(20)
+                Do Until CBool(GetType(lorlaVia_QuanLyNotification).GetField("mLoad", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)) OrElse Date.Now > until
+                    Application.DoEvents()
+                Loop
+                frm.grvDanhSach.FocusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle
+                frm.grvDanhSach.FocusedRowHandle = 0
+                Assert.Equal(2, frm.grvDanhSachNguoiNhan.RowCount)
+                press(frm.grvDanhSachNguoiNhan, frm.GridColumn13, frm.btnXoaThongBaoNguoiNhan)
+                Assert.Equal(1, Count("Plan_ThongBao_NguoiNhan WHERE ID_thong_bao = " & tb))
+                press(frm.grvDanhSach, frm.GridColumn8, frm.btnXoaThongBao)
+            End Using
+            Assert.Equal(0, Count("Plan_ThongBao WHERE ID_thong_bao = " & tb) + Count("Plan_ThongBao_NguoiNhan WHERE ID_thong_bao = " & tb))
+        Finally
+            Connect.Execute("DELETE FROM Plan_ThongBao_NguoiNhan WHERE ID_thong_bao = " & tb)
+            Connect.Execute("DELETE FROM Plan_ThongBao WHERE ID_thong_bao = " & tb)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb LIKE N'TB-X%'")
+        End Try
+    End Sub
 End Class
