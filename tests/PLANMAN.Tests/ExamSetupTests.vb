@@ -410,7 +410,8 @@ Public Class ExamSetupTests
         Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (Ten_lop_hp) VALUES (N'TD-LHP')")
         Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990121, N'TD-M', N'Môn tách đề')" & vbCrLf &
                         "INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, ID_lop_tc, [Group], ID_thanh_phan_thi, ID_hinh_thuc, So_tin_chi, So_phut_thi, ID_nguon_du_lieu) VALUES (" & dot & ", 990121, " & loptc & ", 1, 0, 0, 3, 90, 0)" & vbCrLf &
-                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", N'990121', 5, 0)")
+                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", N'990121', 5, 0)" & vbCrLf &
+                        "INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & loptc & ", 1, 0, 3, '" & year & "-09-01', '" & year & "-12-18')")
         Dim groups = Function() Connect.SelectTable("SELECT [Group] FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & " ORDER BY [Group]").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray()
         Try
             Using frm As New lorlaVia_DotThiTheoKy()
@@ -429,6 +430,9 @@ Public Class ExamSetupTests
                         Assert.Equal({1, 2}, groups())
                         Dim added = Enumerable.Range(0, v.RowCount).First(Function(h) CInt(v.GetRowCellValue(h, "Group")) = 2)
                         v.SetRowCellValue(added, "Chon", True)
+                        ' the ticked version shows its class's last teaching day
+                        d.btnLoadNgayKetThuc_.PerformClick()
+                        Assert.Equal(New Date(year, 12, 18), CDate(v.GetRowCellValue(added, "Ngay_ket_thuc")))
                         d.btnNhapMaDe.PerformClick()
                         d.btnCapNhat.PerformClick()
                         Assert.Equal({1, 5}, groups())
@@ -441,7 +445,7 @@ Public Class ExamSetupTests
         Finally
             Connect.Execute("DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf &
                             "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM dmMonHoc WHERE ID_mon = 990121" & vbCrLf &
-                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc)
+                            "DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf & "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc)
         End Try
     End Sub
     ' The template of the period's exam sessions, one column per unit, is exported; the numbers typed in it are imported.
@@ -556,6 +560,84 @@ Public Class ExamSetupTests
             End Using
             Dim numbers = Connect.SelectTable("SELECT s.Ma_sv, t.SBD FROM TCT_DotThi_ThiSinh t JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE t.ID_dot_thi_phong = " & room & " ORDER BY s.Ma_sv")
             Assert.Equal({"CP-SV1:003", "CP-SV2:004", "CP-SV3:005"}, numbers.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)).ToArray())
+        Finally
+            RemoveChia(k)
+        End Try
+    End Sub
+    ' The same jobs for the ticked subjects: divided by the typed capacity, locked, generated, withdrawn and unlocked.
+    <Fact>
+    Public Sub ChiaSoLuongPhong_DividesLocksGeneratesWithdrawsAndUnlocksTheTickedSubjects()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Dim planned = Function() Connect.SelectTable("SELECT isLock, isGen FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & k(0)).Rows(0).ItemArray.Select(Function(v) CBool(v)).ToArray()
+        Dim made = Function() CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_ToChucThiPhong_TC p JOIN MARK_TochucThi_TC t ON t.ID_thi = p.ID_thi_main WHERE t.ID_dot_thi = " & k(0)))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenChia(year, k(0))
+                Dim press = Sub(item As DevExpress.XtraBars.BarItem)
+                                frm.grvDanhSach.SetRowCellValue(0, "Chon", True)
+                                DirectoryScreenTests.Steps(Sub() item.PerformClick(), "Yes,OK=2")
+                            End Sub
+                press(frm.btnChiTheoSoLuongTichNhieu)
+                Assert.Equal("P 1:2,P 2:1", String.Join(",", Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & k(0) & " ORDER BY Ten_phong").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+                ' the rooms get their exam day (set in the exam schedule screen)
+                Connect.Execute("UPDATE TCT_DotThi_Phong SET Ngay_thi = '" & year & "-12-12', Tu_tiet = 0 WHERE ID_dot_thi = " & k(0))
+                press(frm.btnKhoaNhieu)
+                Assert.Equal({True, False}, planned())
+                press(frm.btnGenNhieu)
+                Assert.Equal(2, made())
+                press(frm.btnThuHoiToChucThiNhieu)
+                Assert.Equal(0, made())
+                press(frm.btnMoKhoaNhieu)
+                Assert.Equal({False, False}, planned())
+            End Using
+        Finally
+            For i As Integer = 0 To 20
+                IO.File.Delete(IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls"))
+            Next
+            RemoveChia(k)
+        End Try
+    End Sub
+    ' A period made by another lecturer, who has not given the user access, is listed only when all periods are shown.
+    <Fact>
+    Public Sub DotThiTheoKy_ListsOtherLecturersPeriodsOnlyWhenAllAreShown()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi, ID_cb_tao, ID_cb_pham_vi) VALUES (2, N'" & year & "-" & (year + 1) & "', N'9', 1, N'KHAC-CB', N'KHAC-CB')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DotThiTheoKy()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = year
+                Dim listed = Function() Enumerable.Range(0, frm.grvDanhSach.RowCount).Select(Function(h) CInt(frm.grvDanhSach.GetRowCellValue(h, "ID_dot_thi"))).ToList()
+                Assert.DoesNotContain(dot, listed())
+                frm.chkHienThiTatCa.Checked = True
+                Assert.Contains(dot, listed())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot)
+        End Try
+    End Sub
+    ' One room per credit class of the ticked subject, holding that class's students numbered in name order.
+    <Fact>
+    Public Sub ChiaSoLuongPhong_MakesOneRoomPerCreditClassOfTheTickedSubject()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenChia(year, k(0))
+                frm.grvDanhSach.SetRowCellValue(0, "Chon", True)
+                DirectoryScreenTests.Steps(Sub()
+                                               frm.btnChiaTheoSoLuongLopTinChi.PerformClick()
+                                               ' the rooms are filled after an awaited step; the period's plan counts them at the end
+                                               Dim until = Date.Now.AddSeconds(20)
+                                               While Connect.SelectTable("SELECT * FROM TCT_DotThi_DuKienMoPhong WHERE So_luong_phong = 1 AND ID_dot_thi = " & k(0)).Rows.Count = 0 AndAlso Date.Now < until
+                                                   Application.DoEvents()
+                                               End While
+                                           End Sub, "Yes,OK")
+            End Using
+            Dim placed = Connect.SelectTable("SELECT p.Ten_phong, p.Si_so, s.Ma_sv, t.SBD FROM TCT_DotThi_ThiSinh t JOIN TCT_DotThi_Phong p ON p.ID_dot_thi_phong = t.ID_dot_thi_phong JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE p.ID_dot_thi = " & k(0) & " ORDER BY t.SBD")
+            Assert.Equal({"P 1/3 CP-SV1:001", "P 1/3 CP-SV2:002", "P 1/3 CP-SV3:003"}, placed.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "/" & r(1) & " " & r(2) & ":" & r(3)).ToArray())
         Finally
             RemoveChia(k)
         End Try
