@@ -1005,8 +1005,10 @@ CREATE PROCEDURE dbo.TCT_DanhSachSinhVienChuaPhanPhong @ID_dot_thi INT, @ID_mon 
 AS
 BEGIN
     SELECT DISTINCT CONVERT(BIT, 0) AS Chon, d.ID_sv, d.ID_lop_tc, h.Ma_sv, h.Ho_ten, h.Ngay_sinh, g.gioi_tinh AS Gioi_tinh, l.Ten_lop, a.Ten_lop_hp,
-           N'' AS So_bao_danh, ISNULL(dt.ID_loai_doi_tuong_thi, 0) AS ID_loai_doi_tuong_thi, pl.Ten_loai_doi_tuong, dt.Ghi_chu
+           N'' AS So_bao_danh, ISNULL(dt.ID_loai_doi_tuong_thi, 0) AS ID_loai_doi_tuong_thi, pl.Ten_loai_doi_tuong, dt.Ghi_chu,
+           td.Hoc_ky AS Hoc_ky_diem, td.Nam_hoc AS Nam_hoc_diem, 1 AS Dot_hoc_diem
     FROM dbo.TCT_DotThi_Mon tm
+    JOIN dbo.TCT_DotThi td ON td.ID_dot_thi = tm.ID_dot_thi
     JOIN dbo.STU_DanhSachLopTinChi d ON d.ID_lop_tc = tm.ID_lop_tc
     JOIN dbo.PLAN_LopTinChi_TC a ON a.ID_lop_tc = d.ID_lop_tc
     JOIN dbo.STU_HoSoSinhVien h ON h.ID_sv = d.ID_sv

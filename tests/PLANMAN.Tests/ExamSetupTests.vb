@@ -168,7 +168,7 @@ Public Class ExamSetupTests
 
     ' A period's subject taken by three students of a credit class; returns the period, the class and the credit class.
     Private Shared Function ChiaData(year As Integer) As Integer()
-        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', 1, '" & year & "-12-01', '" & year & "-12-20')")
         Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop) VALUES (N'CP-LOP')")
         Dim loptc = NewId("INSERT INTO PLAN_LopTinChi_TC (Ten_lop_hp) VALUES (N'CP-LHP')")
         Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ten_mon, So_phut_thi) VALUES (990041, N'Môn chia phòng', 90)" & vbCrLf &
@@ -638,6 +638,35 @@ Public Class ExamSetupTests
             End Using
             Dim placed = Connect.SelectTable("SELECT p.Ten_phong, p.Si_so, s.Ma_sv, t.SBD FROM TCT_DotThi_ThiSinh t JOIN TCT_DotThi_Phong p ON p.ID_dot_thi_phong = t.ID_dot_thi_phong JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE p.ID_dot_thi = " & k(0) & " ORDER BY t.SBD")
             Assert.Equal({"P 1/3 CP-SV1:001", "P 1/3 CP-SV2:002", "P 1/3 CP-SV3:003"}, placed.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "/" & r(1) & " " & r(2) & ":" & r(3)).ToArray())
+        Finally
+            RemoveChia(k)
+        End Try
+    End Sub
+    ' In the manual division dialog of a room, ticked unplaced students are added to the room and a ticked one removed.
+    <Fact>
+    Public Sub ChiaSoLuongPhong_AddsAndRemovesTheTickedStudentsOfARoomByHand()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Dim room = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & k(0) & ", N'990041', 0, 0, N'P 1', 3)")
+        Dim inRoom = Function() String.Join(",", Connect.SelectTable("SELECT s.Ma_sv FROM TCT_DotThi_ThiSinh t JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE t.ID_dot_thi_phong = " & room & " ORDER BY s.Ma_sv").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        Dim added As String = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenChia(year, k(0))
+                frm.grvDanhSachPhong.FocusedRowHandle = 0
+                DirectoryScreenTests.Steps(Sub() frm.btnChiaThuCong.PerformClick(), "Yes,OK",
+                    Sub(d As lorlaVia_ChiaSinhVienThuCong)
+                        Dim tick = Sub(v As DevExpress.XtraGrid.Views.Grid.GridView, ma As String) v.SetRowCellValue(Enumerable.Range(0, v.RowCount).First(Function(h) Equals(v.GetRowCellValue(h, "Ma_sv"), ma)), "Chon", True)
+                        tick(d.grvDanhSachTapSinhVien, "CP-SV1")
+                        tick(d.grvDanhSachTapSinhVien, "CP-SV3")
+                        d.btnThemSv.PerformClick()
+                        added = inRoom()
+                        tick(d.grvDanhSach, "CP-SV1")
+                        d.btnXoaSv.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal("CP-SV1,CP-SV3", added)
+            Assert.Equal("CP-SV3", inRoom())
         Finally
             RemoveChia(k)
         End Try
