@@ -546,7 +546,7 @@ Public Class ExamSetupTests
     End Sub
     ' The ticked room's candidates are numbered by student code from the typed start, with the typed number of digits.
     <Fact>
-    Public Sub ChiaSoLuongPhong_NumbersTheTickedRoomsCandidatesByStudentCode()
+    Public Sub ChiaSoLuongPhong_NumbersTheTickedRoomsCandidatesByStudentCode_AndTheTickedSubjectsByName()
         Dim year As Integer = Date.Today.Year + 4
         Dim k = ChiaData(year)
         Dim room = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & k(0) & ", N'990041', 0, 0, N'P 1', 3)")
@@ -556,10 +556,14 @@ Public Class ExamSetupTests
             Using frm = OpenChia(year, k(0))
                 frm.grvDanhSachPhong.SetRowCellValue(0, "Chon", True)
                 ' the three questions (order by student code, start, digits) are each answered 3
+                Dim numbers = Function() Connect.SelectTable("SELECT s.Ma_sv, t.SBD FROM TCT_DotThi_ThiSinh t JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE t.ID_dot_thi_phong = " & room & " ORDER BY s.Ma_sv").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)).ToArray()
                 DirectoryScreenTests.Steps(Sub() frm.btnDanhSoBaoDanh.PerformClick(), "OK=3")
+                Assert.Equal({"CP-SV1:003", "CP-SV2:004", "CP-SV3:005"}, numbers())
+                ' the ticked subjects' rooms numbered again: by name (2), from 2, two digits
+                frm.grvDanhSach.SetRowCellValue(0, "Chon", True)
+                DirectoryScreenTests.Steps(Sub() frm.btnDanhSoBaoDanhCacMon.PerformClick(), "OK=2")
+                Assert.Equal({"CP-SV1:02", "CP-SV2:03", "CP-SV3:04"}, numbers())
             End Using
-            Dim numbers = Connect.SelectTable("SELECT s.Ma_sv, t.SBD FROM TCT_DotThi_ThiSinh t JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE t.ID_dot_thi_phong = " & room & " ORDER BY s.Ma_sv")
-            Assert.Equal({"CP-SV1:003", "CP-SV2:004", "CP-SV3:005"}, numbers.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)).ToArray())
         Finally
             RemoveChia(k)
         End Try
