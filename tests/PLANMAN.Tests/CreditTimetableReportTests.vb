@@ -284,22 +284,23 @@ Public Class CreditTimetableReportTests
 
 
 
-    <Fact>
-    Public Sub XepTheoDanhSach_OpensTheManualSchedulerOnThePeriodsSessions()
+    ' "Xếp theo danh sách" and "Xếp theo lớp phạm vi" open their scheduler on the period: its session list shows the class.
+    <Theory, InlineData("btnXepList", "Xếp lịch thủ công: "), InlineData("btnXepLichTheoPhamVi", "Xếp lịch theo lớp phạm vi: ")>
+    Public Sub XepLich_OpensTheSchedulerOnThePeriodsSessions(item As String, dialog As String)
         Dim ids As Integer() = Nothing, tc As Integer() = Nothing, gv As String = Nothing
         Dim d = MakeData(ids, tc, gv)
         Dim rows As New List(Of String)
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm = Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f)
-                                                                                  Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieuThuCong)
-                                                                                  If x Is Nothing Then Return False
-                                                                                  Dim v = x.grvSuKien
+                                                                                  Dim p = f.GetType().GetProperty("grvSuKien", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                                                  If p Is Nothing Then Return False
+                                                                                  Dim v = CType(p.GetValue(f), DevExpress.XtraGrid.Views.Grid.GridView)
                                                                                   rows.AddRange(Enumerable.Range(0, v.RowCount).Select(Function(h) String.Join(" ", {"Ten_lop_tc", "Thu", "Tiet", "So_phong", "Ho_ten"}.Select(Function(c) v.GetRowCellValue(h, c)))))
                                                                                   Return False
                                                                               End Function)
-                frm.btnXepList.PerformClick()
-                Assert.Equal({"Xếp lịch thủ công: "}, answer.Seen)
+                CType(frm.GetType().GetField("_" & item, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), ToolStripItem).PerformClick()
+                Assert.Equal({dialog}, answer.Seen)
             End Using
             Assert.Equal({"TKB-TC.1 3 1-3 P-TKB Nguyễn Văn Giảng"}, rows)
         Finally
