@@ -122,9 +122,10 @@ Namespace ESS.Bussines
             mHoc_ky = Hoc_ky : mNam_hoc = If(Nam_hoc, "") : mCa_hoc = Ca_hoc
         End Sub
 
-        ' The term's subject plans of a department that have practice weeks (Thuc_tap), with their class.
+        ' The term's subject plans of a department that have practice weeks (Thuc_tap), with their class and placement (weeks as text:
+        ' the placement dialog blanks them when it deletes one).
         Public Function Load_MonHocLamSang(Hoc_ky As Integer, Nam_hoc As String, ID_bm As Integer) As DataTable
-            Return Q("SELECT CAST(0 AS BIT) AS Chon, km.ID_kh_mon, km.ID_lop, l.Ten_lop, dm.ID_bm, dm.Ten_mon, km.Thuc_tap, ls.ID_kh_ls, ls.Tu_tuan, ls.Den_tuan, ls.Nhom FROM PLAN_KeHoachMon km " &
+            Return Q("SELECT CAST(0 AS BIT) AS Chon, km.ID_kh_mon, km.ID_lop, l.Ten_lop, dm.ID_bm, dm.Ten_mon, km.Thuc_tap, ls.ID_kh_ls, CONVERT(NVARCHAR(10), ls.Tu_tuan) AS Tu_tuan, CONVERT(NVARCHAR(10), ls.Den_tuan) AS Den_tuan, ls.Nhom FROM PLAN_KeHoachMon km " &
                      "JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc dm ON dm.ID_mon = km.ID_mon LEFT JOIN PLAN_KeHoachLamSang ls ON ls.ID_kh_mon = km.ID_kh_mon " &
                      "WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh AND dm.ID_bm = @bm AND ISNULL(km.Thuc_tap,0) > 0 ORDER BY l.Ten_lop", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@bm", ID_bm))
         End Function
@@ -137,10 +138,20 @@ Namespace ESS.Bussines
             For Each w As DataRow In weeks.Rows
                 If Not dt.Columns.Contains("T." & w("ID_kh_tuan").ToString) Then dt.Columns.Add("T." & w("ID_kh_tuan").ToString, GetType(String))
             Next
-            Dim ls As DataTable = Q("SELECT ls.ID_bm, bm.Bo_mon, ls.Nhom, ls.Tu_tuan, ls.Den_tuan, l.Ten_lop FROM PLAN_KeHoachLamSang ls JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = ls.ID_kh_mon " &
+            ' Each department with practice weeks in the term's subject plans has its first group's row, placed or not.
+            For Each r As DataRow In Q("SELECT DISTINCT dm.ID_bm, bm.Bo_mon FROM PLAN_KeHoachMon km JOIN dmMonHoc dm ON dm.ID_mon = km.ID_mon JOIN dmBoMon bm ON bm.ID_bm = dm.ID_bm " &
+                                       "WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh AND ISNULL(km.Thuc_tap,0) > 0 ORDER BY bm.Bo_mon", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, ""))).Rows
+                dt.Rows.Add(Str(r("Bo_mon")), 1, N(r("ID_bm")))
+            Next
+            Dim ls As DataTable = Q("SELECT ls.ID_kh_ls, ls.ID_bm, bm.Bo_mon, ls.Nhom, ls.Tu_tuan, ls.Den_tuan, l.Ten_lop FROM PLAN_KeHoachLamSang ls JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = ls.ID_kh_mon " &
                 "JOIN STU_Lop l ON l.ID_lop = km.ID_lop LEFT JOIN dmBoMon bm ON bm.ID_bm = ls.ID_bm WHERE km.Hoc_ky = @hk AND km.Nam_hoc = @nh AND (@ca < 0 OR ls.Ca_hoc = @ca) ORDER BY bm.Bo_mon, ls.Nhom",
                 P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@ca", mCa_hoc))
+            ' The placements made and deleted since the last save show as they will be saved.
+            For Each k In mAdd.Where(Function(x) mCa_hoc < 0 OrElse x.Ca_hoc = mCa_hoc)
+                ls.Rows.Add(0, k.ID_bm, DBNull.Value, k.Nhom, k.Tu_tuan, k.Den_tuan, k.Ten_lop)
+            Next
             For Each r As DataRow In ls.Rows
+                If mDel.Contains(N(r("ID_kh_ls"))) Then Continue For
                 Dim row As DataRow = dt.Select("ID_bm = " & N(r("ID_bm")) & " AND Nhom = " & N(r("Nhom"))).FirstOrDefault
                 If row Is Nothing Then row = dt.Rows.Add(Str(r("Bo_mon")), N(r("Nhom")), N(r("ID_bm")))
                 For Each w As DataRow In weeks.Rows

@@ -28,7 +28,7 @@ Namespace ESS.Bussines
         Public Property dtThietLapThanhPhanMon As DataTable
 
         Private Const SelectMon As String =
-            "SELECT km.ID_kh_mon, CAST(km.ID_kh_mon AS NVARCHAR(20)) AS ID_kh_mons, km.ID_lop, ISNULL(lg.ID_lops, '') AS ID_lops, l.Ten_lop, km.ID_mon, m.Ky_hieu, m.Ten_mon, km.STT_mon, " &
+            "SELECT km.ID_kh_mon, ISNULL(lg.ID_kh_mons, '') AS ID_kh_mons, km.ID_lop, ISNULL(lg.ID_lops, '') AS ID_lops, l.Ten_lop, km.ID_mon, m.Ky_hieu, m.Ten_mon, km.STT_mon, " &
             "km.So_hoc_trinh, km.Ly_thuyet, km.Thuc_hanh, km.Bai_tap, km.Bai_tap_lon, km.Thuc_tap, km.So_top, km.So_lop_lt AS So_lop_LT, km.Tong_so_tiet, km.Hoc_ky, km.Nam_hoc, " &
             "km.ID_cb, gv.Ma_cb, gv.Ho_ten, km.ID_cb2, km.ID_cb3, ISNULL(km.ID_phong_hoc, 0) AS ID_phong_hoc, ph.So_phong, km.ID_lop_ghep, ISNULL(lg.Ten_lop_ghep, '') AS Ten_lop_ghep, l.ID_he, h.Ten_he, l.Khoa_hoc, l.Nien_khoa, l.ID_khoa, l.ID_chuyen_nganh, cn.Chuyen_nganh, " &
             "m.ID_bm AS ID_bo_mon, bm.Bo_mon, l.ID_dt, l.ID_co_so_dt AS ID_co_so, l.So_sv AS Si_so, CAST(0 AS BIT) AS Chon, cn.ID_nganh, bm.ID_khoa AS ID_khoa_mon, " &
@@ -294,7 +294,15 @@ Namespace ESS.Bussines
 
         Public Function XuatBaocao_KehoachMon_TKB_Chitiet(ID_khs As String, Hoc_ky As Integer, Nam_hoc As String, dsID_lops As String, Tu_tuan As Integer, Den_tuan As Integer,
                                                           LichThi As Boolean, ID_he As Integer, Khoa_hoc As Integer) As DataTable
-            Return Baocao_KehoachMon_Chitiet(ID_khs, Hoc_ky, Nam_hoc, dsID_lops, Tu_tuan, Den_tuan, LichThi, ID_he, Khoa_hoc, False)
+            ' The export's grid and report read the department, lecturer and room under these names, and the periods not yet placed in a week.
+            Dim dt As DataTable = Baocao_KehoachMon_Chitiet(ID_khs, Hoc_ky, Nam_hoc, dsID_lops, Tu_tuan, Den_tuan, LichThi, ID_he, Khoa_hoc, False)
+            For Each c In {"Ten_bo_mon", "Ten_giang_vien", "Phong_hoc", "Ly_thuyet_con_lai", "Thuc_hanh_con_lai"} : dt.Columns.Add(c, GetType(String)) : Next
+            For Each r As DataRow In dt.Rows
+                Dim sums As DataTable = Q("SELECT ISNULL(SUM(ISNULL(So_tiet_ly_thuyet, So_tiet)), 0), ISNULL(SUM(So_tiet_thuc_hanh), 0) FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = @m", P("@m", N(r("ID_kh_mon"))))
+                r("Ten_bo_mon") = Str(r("Bo_mon")) : r("Ten_giang_vien") = Str(r("Ho_ten")) : r("Phong_hoc") = Str(r("So_phong"))
+                r("Ly_thuyet_con_lai") = N(r("Ly_thuyet")) - N(sums.Rows(0)(0)) : r("Thuc_hanh_con_lai") = N(r("Thuc_hanh")) - N(sums.Rows(0)(1))
+            Next
+            Return dt
         End Function
 
         ' Long form for printing: one row per subject plan and week (ID_kh_tuan, Tuan_thu, Tu_ngay, Den_ngay, So_tiet).
