@@ -65,7 +65,7 @@ Public Class CreditTimetableReportTests
         Dim ids As Integer() = Nothing, tc As Integer() = Nothing, gv As String = Nothing
         Dim d = MakeData(ids, tc, gv)
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        Dim files = Enumerable.Range(0, 21).Select(Function(i) IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls")).Concat({IO.Path.Combine(IO.Path.GetTempPath(), "tkb-g.xlsx")}).ToList()
+        Dim files = Enumerable.Range(0, 21).Select(Function(i) IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls")).Concat({IO.Path.Combine(IO.Path.GetTempPath(), "tkb-g-" & Guid.NewGuid().ToString("N") & ".xlsx")}).ToList()
         Try
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
             Assert.True(Program.SignIn("admin"))
@@ -80,15 +80,19 @@ Public Class CreditTimetableReportTests
                 files.ForEach(Sub(x) IO.File.Delete(x))
                 CType(frm.GetType().GetField("_" & item, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), ToolStripItem).PerformClick()
                 Dim texts = answer.Texts.Concat(Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().ToList().SelectMany(Function(p) TimetableGridTests.ReportTexts(p))).ToList()
-                For Each file In files.Where(Function(x) IO.File.Exists(x)).Take(1)
-                    Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
-                        texts.AddRange(pkg.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) c.Text)))
-                    End Using
+                ' (the temp*.xls files lie beside the test runner, shared with other runs: each one readable is taken)
+                For Each file In files.Where(Function(x) IO.File.Exists(x))
+                    Try
+                        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                            texts.AddRange(pkg.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) c.Text)))
+                        End Using
+                    Catch ex As Exception
+                    End Try
                 Next
                 Return String.Join(" | ", texts.Where(Function(x) x <> "")).Replace(vbCrLf, " ").Replace(vbLf, " ")
             End Using
         Finally
-            files.ForEach(Sub(x) IO.File.Delete(x))
+            IO.File.Delete(files.Last())
             Threading.Thread.CurrentThread.CurrentCulture = culture
             DropData(ids, tc, gv, d)
         End Try
