@@ -65,7 +65,7 @@ Public Class CreditTimetableReportTests
         Dim ids As Integer() = Nothing, tc As Integer() = Nothing, gv As String = Nothing
         Dim d = MakeData(ids, tc, gv)
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        Dim files = Enumerable.Range(0, 21).Select(Function(i) IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls")).Concat({IO.Path.Combine(IO.Path.GetTempPath(), "tkb-g.xlsx")}).ToList()
+        Dim files = Enumerable.Range(0, 21).Select(Function(i) IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls")).Concat({IO.Path.Combine(IO.Path.GetTempPath(), "tkb-g-" & Guid.NewGuid().ToString("N") & ".xlsx")}).ToList()
         Try
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
             Assert.True(Program.SignIn("admin"))
@@ -80,15 +80,19 @@ Public Class CreditTimetableReportTests
                 files.ForEach(Sub(x) IO.File.Delete(x))
                 CType(frm.GetType().GetField("_" & item, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), ToolStripItem).PerformClick()
                 Dim texts = answer.Texts.Concat(Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().ToList().SelectMany(Function(p) TimetableGridTests.ReportTexts(p))).ToList()
-                For Each file In files.Where(Function(x) IO.File.Exists(x)).Take(1)
-                    Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
-                        texts.AddRange(pkg.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) c.Text)))
-                    End Using
+                ' (the temp*.xls files lie beside the test runner, shared with other runs: each one readable is taken)
+                For Each file In files.Where(Function(x) IO.File.Exists(x))
+                    Try
+                        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                            texts.AddRange(pkg.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) c.Text)))
+                        End Using
+                    Catch ex As Exception
+                    End Try
                 Next
                 Return String.Join(" | ", texts.Where(Function(x) x <> "")).Replace(vbCrLf, " ").Replace(vbLf, " ")
             End Using
         Finally
-            files.ForEach(Sub(x) IO.File.Delete(x))
+            IO.File.Delete(files.Last())
             Threading.Thread.CurrentThread.CurrentCulture = culture
             DropData(ids, tc, gv, d)
         End Try
@@ -284,22 +288,23 @@ Public Class CreditTimetableReportTests
 
 
 
-    <Fact>
-    Public Sub XepTheoDanhSach_OpensTheManualSchedulerOnThePeriodsSessions()
+    ' "Xếp theo danh sách" and "Xếp theo lớp phạm vi" open their scheduler on the period: its session list shows the class.
+    <Theory, InlineData("btnXepList", "Xếp lịch thủ công: "), InlineData("btnXepLichTheoPhamVi", "Xếp lịch theo lớp phạm vi: ")>
+    Public Sub XepLich_OpensTheSchedulerOnThePeriodsSessions(item As String, dialog As String)
         Dim ids As Integer() = Nothing, tc As Integer() = Nothing, gv As String = Nothing
         Dim d = MakeData(ids, tc, gv)
         Dim rows As New List(Of String)
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm = Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f)
-                                                                                  Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieuThuCong)
-                                                                                  If x Is Nothing Then Return False
-                                                                                  Dim v = x.grvSuKien
+                                                                                  Dim p = f.GetType().GetProperty("grvSuKien", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                                                  If p Is Nothing Then Return False
+                                                                                  Dim v = CType(p.GetValue(f), DevExpress.XtraGrid.Views.Grid.GridView)
                                                                                   rows.AddRange(Enumerable.Range(0, v.RowCount).Select(Function(h) String.Join(" ", {"Ten_lop_tc", "Thu", "Tiet", "So_phong", "Ho_ten"}.Select(Function(c) v.GetRowCellValue(h, c)))))
                                                                                   Return False
                                                                               End Function)
-                frm.btnXepList.PerformClick()
-                Assert.Equal({"Xếp lịch thủ công: "}, answer.Seen)
+                CType(frm.GetType().GetField("_" & item, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), ToolStripItem).PerformClick()
+                Assert.Equal({dialog}, answer.Seen)
             End Using
             Assert.Equal({"TKB-TC.1 3 1-3 P-TKB Nguyễn Văn Giảng"}, rows)
         Finally
