@@ -8,9 +8,11 @@ export MONO_IOMAP=all
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 out=$(mktemp)
 set +e
-# Mono's libgdiplus now and then aborts in native font code (a runtime fault, not a test's): such a run is made once more.
+# Mono's libgdiplus now and then aborts in native code (a runtime fault, not a test's): such a run is made again,
+# on a freshly loaded database (the aborted run leaves its rows behind).
 export MONO_DEBUG=no-gdb-backtrace
-for attempt in 1 2; do
+for attempt in 1 2 3; do
+  if [ "$attempt" -gt 1 ] && [ -f scripts/db.sh ]; then bash scripts/db.sh --reset; fi
   timeout 1800 xvfb-run -a mono "$runner" tests/PLANMAN.Tests/bin/Debug/PLANMAN.Tests.dll -parallel none 2>&1 | tee "$out"
   rc=${PIPESTATUS[0]}
   grep -q "Native Crash Reporting" "$out" || break
