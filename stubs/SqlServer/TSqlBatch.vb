@@ -16,6 +16,8 @@ Namespace SqlServerStandIn
         Private Const HelpersVersion = 10
         ''' <summary>lower-case name -> spelling of the schema (CREATE TABLE texts).</summary>
         Public ReadOnly Names As New Dictionary(Of String, String)
+        ''' <summary>lower-case column name -> its PostgreSQL type, for the names that the schema's tables give one type.</summary>
+        Public ReadOnly Types As New Dictionary(Of String, String)
 
         Public Sub Ensure(pg As NpgsqlConnection)
             Dim key = pg.Host & ":" & pg.Port & "/" & pg.Database
@@ -39,6 +41,14 @@ Namespace SqlServerStandIn
                     SyncLock Names
                         While rd.Read()
                             Names(rd.GetString(0)) = rd.GetString(1)
+                        End While
+                    End SyncLock
+                End Using
+                Using cmd As New NpgsqlCommand("SELECT a.attname, min(y.typname) FROM pg_attribute a JOIN pg_class c ON c.oid = a.attrelid JOIN pg_type y ON y.oid = a.atttypid " &
+                                               "WHERE c.relnamespace = 'public'::regnamespace AND c.relkind = 'r' AND a.attnum > 0 AND NOT a.attisdropped GROUP BY a.attname HAVING count(DISTINCT y.typname) = 1", pg), rd = cmd.ExecuteReader()
+                    SyncLock Types
+                        While rd.Read()
+                            Types(rd.GetString(0)) = rd.GetString(1)
                         End While
                     End SyncLock
                 End Using

@@ -122,6 +122,7 @@ Namespace SqlServerStandIn
             Dim t = StripDbo(t0)
             If t.Count = 0 Then Return t
             If t(0).Is_("WITH") Then
+                If SelfReferencing(t) Then t.Insert(1, W("RECURSIVE"))
                 ' WITH cte AS (...) UPDATE/DELETE/INSERT ...: rewrite the main statement after the CTEs
                 Dim mv = TopIndex(t, 1, t.Count, "SELECT", "INSERT", "UPDATE", "DELETE")
                 If mv > 0 AndAlso Not t(mv).Is_("SELECT") Then
@@ -139,6 +140,26 @@ Namespace SqlServerStandIn
                     Return RW(t, 0, t.Count).Concat({W("RESTART"), W("IDENTITY")}).ToList()
             End Select
             Return RW(t, 0, t.Count)
+        End Function
+
+        ''' <summary>WITH a AS (...), b (cols) AS (...): True when a CTE names itself in its body (T-SQL recursion; PostgreSQL
+        ''' takes it only as WITH RECURSIVE).</summary>
+        Private Shared Function SelfReferencing(t As List(Of Tok)) As Boolean
+            Dim i = 1
+            While i + 2 < t.Count AndAlso (t(i).Kind = TokKind.Word OrElse t(i).Kind = TokKind.QName)
+                Dim name = AsciiLower(t(i).Text)
+                i += 1
+                If t(i).Text = "(" Then i = CloseParen(t, i) + 1
+                If i + 1 >= t.Count OrElse Not t(i).Is_("AS") OrElse t(i + 1).Text <> "(" Then Return False
+                Dim e = CloseParen(t, i + 1)
+                For j = i + 2 To e - 1
+                    If (t(j).Kind = TokKind.Word OrElse t(j).Kind = TokKind.QName) AndAlso AsciiLower(t(j).Text) = name AndAlso t(j - 1).Text <> "." Then Return True
+                Next
+                i = e + 1
+                If i >= t.Count OrElse t(i).Text <> "," Then Return False
+                i += 1
+            End While
+            Return False
         End Function
 
         ''' <summary>Removes "dbo." and "db.dbo." prefixes (one schema in PostgreSQL).</summary>
@@ -412,7 +433,9 @@ Namespace SqlServerStandIn
                     Dim e = CloseParen(t, i)
                     ' old-style table hint "t (NOLOCK)"
                     If e = i + 2 AndAlso Hints.Contains(t(i + 1).Text) Then i = e + 1 : Continue While
-                    o.Add(R("(")) : o.AddRange(RW(t, i + 1, Math.Min(e, b))) : o.Add(R(")"))
+                    Dim inner = RW(t, i + 1, Math.Min(e, b))
+                    If o.Count > 0 AndAlso o(o.Count - 1).Is_("AS") Then TypeNulls(inner)
+                    o.Add(R("(")) : o.AddRange(inner) : o.Add(R(")"))
                     i = e + 1
                     ' (...).value('.', 'nvarchar(max)') after FOR XML ... TYPE
                     If i + 2 < b AndAlso t(i).Text = "." AndAlso t(i + 1).Is_("VALUE", "QUERY") AndAlso t(i + 2).Text = "(" Then i = CloseParen(t, i + 2) + 1
@@ -492,6 +515,7 @@ Namespace SqlServerStandIn
             End While
             If pendingOnTrue Then o.Add(W("ON")) : o.Add(W("TRUE"))
             FixCaseTypes(o)
+            FixUnionTypes(o)
             If limit IsNot Nothing Then
                 o.Add(R("LIMIT")) : o.AddRange(limit)
             End If
@@ -528,6 +552,84 @@ Namespace SqlServerStandIn
                     o.Insert(b.Item2, R(")")) : o.Insert(b.Item2 + 1, R("::")) : o.Insert(b.Item2 + 2, W("text"))
                     o.Insert(b.Item1, R("("))
                 Next
+            Next
+        End Sub
+
+        Private Shared Function SchemaType(k As Tok) As String
+            Dim y As String = Nothing
+            If k.Kind = TokKind.Word OrElse k.Kind = TokKind.QName Then
+                SyncLock PgSetup.Types
+                    PgSetup.Types.TryGetValue(AsciiLower(k.Text), y)
+                End SyncLock
+            End If
+            Return y
+        End Function
+
+        ''' <summary>A CTE's "NULL alias" select item: T-SQL leaves its type open, PostgreSQL makes it text (which then fails
+        ''' in a UNION with a date or number); it is given the type that the schema gives the column of that name.</summary>
+        Private Shared Sub TypeNulls(o As List(Of Tok))
+            For j = o.Count - 2 To 1 Step -1
+                If Not o(j).Is_("NULL") OrElse Not (o(j - 1).Is_("SELECT", "DISTINCT") OrElse o(j - 1).Text = ",") Then Continue For
+                Dim y = SchemaType(o(If(o(j + 1).Is_("AS") AndAlso j + 2 < o.Count, j + 2, j + 1)))
+                If y IsNot Nothing AndAlso y <> "text" AndAlso y <> "varchar" Then o.InsertRange(j + 1, {R("::"), W(y)})
+            Next
+        End Sub
+
+        ''' <summary>UNION (EXCEPT, INTERSECT) of a number literal with a BIT column at the same place of the select lists:
+        ''' T-SQL makes it int, PostgreSQL can't match integer with boolean; the column is cast to integer.</summary>
+        Private Shared Sub FixUnionTypes(o As List(Of Tok))
+            Dim cuts As New List(Of Integer) From {-1}
+            Dim d = 0
+            For j = 0 To o.Count - 1
+                If o(j).Kind = TokKind.Op AndAlso o(j).Text = "(" Then d += 1
+                If o(j).Kind = TokKind.Op AndAlso o(j).Text = ")" Then d -= 1
+                If d = 0 AndAlso o(j).Is_("UNION", "EXCEPT", "INTERSECT") Then cuts.Add(j)
+            Next
+            If cuts.Count = 1 Then Return
+            cuts.Add(o.Count)
+            Dim lists As New List(Of List(Of Tuple(Of Integer, Integer)))
+            For c = 0 To cuts.Count - 2
+                Dim s = cuts(c) + 1, e = cuts(c + 1)
+                If s < e AndAlso o(s).Is_("ALL", "DISTINCT") Then s += 1
+                If s < e AndAlso o(s).Text = "(" Then e = Math.Min(e, CloseParen(o, s) + 1)
+                While s < e AndAlso o(s).Text = "(" AndAlso CloseParen(o, s) = e - 1
+                    s += 1 : e -= 1
+                End While
+                Dim sel = TopIndex(o, s, e, "SELECT")
+                If sel < 0 Then Continue For
+                s = sel + 1
+                If s < e AndAlso o(s).Is_("ALL", "DISTINCT") Then s += 1
+                Dim f = TopIndex(o, s, e, "FROM", "INTO", "WHERE", "GROUP", "ORDER")
+                If f >= 0 Then e = f
+                Dim items As New List(Of Tuple(Of Integer, Integer))
+                d = 0
+                For j = s To e - 1
+                    If o(j).Kind = TokKind.Op AndAlso o(j).Text = "(" Then d += 1
+                    If o(j).Kind = TokKind.Op AndAlso o(j).Text = ")" Then d -= 1
+                    If d = 0 AndAlso o(j).Kind = TokKind.Op AndAlso o(j).Text = "," Then items.Add(Tuple.Create(s, j)) : s = j + 1
+                Next
+                items.Add(Tuple.Create(s, e))
+                lists.Add(items)
+            Next
+            If lists.Count = 0 Then Return
+            Dim casts As New List(Of Tuple(Of Integer, Integer))
+            For p = 0 To lists.Max(Function(l) l.Count) - 1
+                Dim pp = p
+                Dim isNum = Function(g As Tuple(Of Integer, Integer)) As Boolean
+                                Dim k = g.Item1 + If(g.Item1 < g.Item2 AndAlso o(g.Item1).Text = "-", 1, 0)
+                                Return k < g.Item2 AndAlso o(k).Kind = TokKind.Num AndAlso g.Item2 - k <= 3
+                            End Function
+                If Not lists.Any(Function(l) pp < l.Count AndAlso isNum(l(pp))) Then Continue For
+                For Each l In lists.Where(Function(x) pp < x.Count AndAlso x(pp).Item2 > x(pp).Item1)
+                    Dim g = l(p), n = g.Item2 - g.Item1
+                    Dim col = If(n >= 3 AndAlso o(g.Item1 + 1).Text = ".", g.Item1 + 2, g.Item1)
+                    Dim rest = g.Item2 - col - 1
+                    If SchemaType(o(col)) = "bool" AndAlso (rest = 0 OrElse rest = 1 OrElse (rest = 2 AndAlso o(col + 1).Is_("AS"))) Then casts.Add(Tuple.Create(g.Item1, col + 1))
+                Next
+            Next
+            For Each g In casts.OrderByDescending(Function(x) x.Item1)
+                o.InsertRange(g.Item2, {W("AS"), W("integer"), R(")")})
+                o.InsertRange(g.Item1, {W("CAST"), R("(")})
             Next
         End Sub
 

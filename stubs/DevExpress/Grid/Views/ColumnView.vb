@@ -1694,7 +1694,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim t As New DataTable("Grid")
             Dim cols = GetVisibleColumns()
             For Each c In cols
-                t.Columns.Add(c.GetCaption(), GetType(Object))
+                ' columns may share a caption: the name is made unique, the caption kept
+                Dim nm = c.GetCaption(), n = 1
+                While t.Columns.Contains(nm)
+                    nm = c.GetCaption() & n : n += 1
+                End While
+                t.Columns.Add(nm, GetType(Object)).Caption = c.GetCaption()
             Next
             For h = 0 To DataRowCount - 1
                 t.Rows.Add(cols.Select(Function(c)
@@ -1726,7 +1731,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim ws = p.Workbook.Worksheets.Add(If(String.IsNullOrEmpty(Name), "Sheet1", Name))
                 Dim cols = GetVisibleColumns()
                 For j = 0 To t.Columns.Count - 1
-                    ws.Cells(1, j + 1).Value = t.Columns(j).ColumnName
+                    ws.Cells(1, j + 1).Value = t.Columns(j).Caption
                     ws.Cells(1, j + 1).Style.Font.Bold = True
                 Next
                 For i = 0 To t.Rows.Count - 1
