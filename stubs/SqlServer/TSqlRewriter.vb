@@ -565,8 +565,9 @@ Namespace SqlServerStandIn
             Return y
         End Function
 
-        ''' <summary>A CTE's "NULL alias" select item: T-SQL leaves its type open, PostgreSQL makes it text (which then fails
-        ''' in a UNION with a date or number); it is given the type that the schema gives the column of that name.</summary>
+        ''' <summary>A CTE's "NULL alias" select item: T-SQL converts it in a later UNION to the other branch's type, PostgreSQL
+        ''' makes it text (which fails there with a date or number); it is given the type that the schema gives the column of
+        ''' that name.</summary>
         Private Shared Sub TypeNulls(o As List(Of Tok))
             For j = o.Count - 2 To 1 Step -1
                 If Not o(j).Is_("NULL") OrElse Not (o(j - 1).Is_("SELECT", "DISTINCT") OrElse o(j - 1).Text = ",") Then Continue For
