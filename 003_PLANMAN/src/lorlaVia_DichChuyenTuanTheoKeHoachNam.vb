@@ -247,13 +247,13 @@ ORDER BY b.Tuan_thu", False, CacheConnect.CacheExpiryTime.seconds_300)
                 su_kien.ID_lop_tc = dr("ID_lop_tc").ToString
                 su_kien.Thu = dr("Thu").ToString
                 su_kien.Tiet = dr("Tiet").ToString
-                su_kien.ID_phong = dr("ID_phong")
+                su_kien.ID_phong = IIf(IsNumeric(dr("ID_phong")), dr("ID_phong"), 0)
                 su_kien.So_tiet = dr("So_tiet").ToString
                 su_kien.isXep = dr("Da_xep_lich").ToString
                 su_kien.ID_cb = dr("ID_cb").ToString
                 su_kien.ID = dr("ID")
                 su_kien.Ghi_chu = dr("Ghi_chu").ToString
-                su_kien.ID_loai_doi_tuong = dr("ID_loai_doi_tuong")
+                su_kien.ID_loai_doi_tuong = IIf(IsNumeric(dr("ID_loai_doi_tuong")), dr("ID_loai_doi_tuong"), 0)
                 su_kien.Tu_nam = dr("Tu_nam_new")
                 su_kien.Den_nam = dr("Den_nam_new")
                 su_kien.Tu_tuan = dr("Tu_tuan_new")

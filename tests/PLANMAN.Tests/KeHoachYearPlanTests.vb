@@ -1,0 +1,73 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The year plan's selection and week shift, the subject-plan screen's view and settings toggles.
+<Collection("Program")>
+Public Class KeHoachYearPlanTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' The year plan filtered on a level: "Chọn tất cả" ticks its classes only; the week shift then moves the sessions of
+    ' their credit classes (copied ones: no room, no audience type) onto the class's teaching weeks of the term.
+    <Fact>
+    Public Sub LapKeHoachNam_TicksTheShownClasses_AndShiftsTheirSessionsToTheTeachingWeeks()
+        Const namHoc As String = "2050-2051"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim hasType = CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM dmLoaiKeHoach WHERE ID_loai_ke_hoach = 1")) > 0
+        If Not hasType Then Connect.Execute("SET IDENTITY_INSERT dmLoaiKeHoach ON INSERT INTO dmLoaiKeHoach (ID_loai_ke_hoach) VALUES (1) SET IDENTITY_INSERT dmLoaiKeHoach OFF")
+        Dim hes = {"Hệ dịch A", "Hệ dịch B"}.Select(Function(t) NewId("INSERT INTO dmHe (Ten_he) VALUES (N'" & t & "')")).ToArray()
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu, ID_loai_ke_hoach) VALUES (N'Ω', N'Học dịch', 1)")
+        Dim lops = {0, 1}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'DC-LOP" & i & "', " & hes(i) & ", 50, 0)")).ToArray()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'DC-M1', N'Môn dịch tuần')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '2090-09-01', '2090-12-31')")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, Ky_hieu_lop_tc, ID_mon, So_tin_chi, He_so) VALUES (" & ky & ", N'DCM1', " & idMon & ", 2, 1)")
+        Dim sks = lops.Select(Function(l)
+                                  Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & l & ", " & plan(2) & ", " & idKyHieu & ")")
+                                  Dim tc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, Huy_lop) VALUES (" & monTc & ", N'DCM1_" & l & "', N'" & l & "', 0)")
+                                  Return NewId("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, ID_cb, Thu, Tiet, So_tiet, Loai_tiet, Da_xep_lich, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay) VALUES (" & tc & ", 0, 2, 1, 3, 1, 1, 1, 1, '2090-09-04', '2090-09-10')")
+                              End Function).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), notes As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmKeHoachNamOpen_New Then
+                                                           CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
+                                                           CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
+                                                       ElseIf TypeOf d Is lorlaVia_DichChuyenTuanTheoKeHoachNam Then
+                                                           Dim s = CType(d, lorlaVia_DichChuyenTuanTheoKeHoachNam)
+                                                           s.luDot.EditValue = ky
+                                                           s.btnTai.PerformClick()
+                                                           notes.AddRange(CType(s.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Ten_lop")) & ": " & CStr(r("Ghi_chu_quet"))))
+                                                           s.btnLuu.PerformClick()
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                frm.luID_he.EditValue = hes(0)
+                frm.chkCheckAll.Checked = True
+                Dim dv = CType(frm.grvDanhSach.DataSource, DataView)
+                Assert.Equal({"DC-LOP0"}, dv.Table.Rows.Cast(Of DataRow).Where(Function(r) True.Equals(r("Chon"))).Select(Function(r) CStr(r("Ten_lop"))))
+                frm.btnChuanHoaDichChuyenTuan.PerformClick()
+            End Using
+            Assert.Equal({"DC-LOP0: Đã dịch"}, notes)
+            Assert.Equal(3, seen.Count)
+            Dim moved = Connect.SelectTable("SELECT Tu_tuan, Den_tuan, Tu_ngay, Den_ngay FROM PLAN_SukiensTinChi_TC WHERE ID IN (" & String.Join(",", sks) & ") ORDER BY ID")
+            Assert.Equal({"2-2 2090-09-11 2090-09-17", "1-1 2090-09-04 2090-09-10"}, moved.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "-" & r(1) & " " & CDate(r(2)).ToString("yyyy-MM-dd") & " " & CDate(r(3)).ToString("yyyy-MM-dd")))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID IN (" & String.Join(",", sks) & ")")
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he IN (" & String.Join(",", hes) & ")")
+            If Not hasType Then Connect.Execute("DELETE FROM dmLoaiKeHoach WHERE ID_loai_ke_hoach = 1")
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+End Class
