@@ -70,4 +70,59 @@ Public Class KeHoachYearPlanTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' The subject-plan rows that the screen paints highlighted (its RowStyle handler), as "class/subject".
+    Private Shared Function Highlighted(view As DevExpress.XtraGrid.Views.Grid.GridView) As String()
+        Dim raise = GetType(DevExpress.XtraGrid.Views.Base.ColumnView).GetMethod("OnRowStyle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return Enumerable.Range(0, view.DataRowCount).Where(Function(h)
+                                                            Dim e As New DevExpress.XtraGrid.Views.Grid.RowStyleEventArgs(h, New DevExpress.Utils.AppearanceObject())
+                                                            raise.Invoke(view, {e})
+                                                            Return e.Appearance.BackColor = Color.SkyBlue
+                                                        End Function).Select(Function(h) CStr(view.GetRowCellValue(h, "Ten_lop")) & "/" & CStr(view.GetRowCellValue(h, "Ky_hieu"))).OrderBy(Function(x) x).ToArray()
+    End Function
+
+    ' The term's subject plans highlighted: those that have a credit class in the chosen round, those with marks, those
+    ' of a merged class; "Xoá bôi màu" takes the highlight away.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_HighlightsThePlansWithACreditClass_WithMarks_OrMerged_AndClearsIt()
+        Const namHoc As String = "2074-2075"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim lops = {"BM-A", "BM-B"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'" & t & "', 74, 0)")).ToArray()
+        Dim mons = {"BM-M1", "BM-M2"}.Select(Function(t) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & t & "', N'Môn " & t & "')")).ToArray()
+        Dim idGhep = NewId("INSERT INTO Plan_LopGhep (Ten_lop_ghep, ID_lops) VALUES (N'BM-A_BM-B', N'" & lops(0) & "," & lops(1) & "')")
+        Dim kms = {NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, ID_lop_ghep) VALUES (" & lops(0) & ", " & mons(0) & ", 1, N'" & namHoc & "', 30, " & idGhep & ")"),
+                   NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, ID_lop_ghep) VALUES (" & lops(1) & ", " & mons(0) & ", 1, N'" & namHoc & "', 30, " & idGhep & ")"),
+                   NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & lops(0) & ", " & mons(1) & ", 1, N'" & namHoc & "', 30)")}
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan) VALUES (1, N'" & namHoc & "', 1, 1, 2)")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, Ky_hieu_lop_tc, ID_mon, So_tin_chi, He_so) VALUES (" & ky & ", N'BMM1', " & mons(0) & ", 2, 1)")
+        Connect.Execute("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, ID_kh_mon, Huy_lop) VALUES (" & monTc & ", N'BMM1_A', N'" & lops(0) & "', " & kms(0) & ", 0)")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (N'BM-SV1', " & lops(0) & ")")
+        Connect.Execute("INSERT INTO MARK_Diem_TC (ID_sv, ID_mon) VALUES (N'BM-SV1', " & mons(1) & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), shown As New List(Of String())
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen)
+                frm.luDot.EditValue = ky
+                For Each bar In {frm.barBoiMauMonDaTaoLopTinChi, frm.barXoaBoiMau, frm.barBoiMauCacMonDaCoDiem, frm.barXoaBoiMau, frm.barBoiMauCacLopGhep}
+                    bar.PerformClick()
+                    shown.Add(Highlighted(frm.grvDanhSach))
+                Next
+            End Using
+            Assert.Equal({"BM-A/BM-M1"}, shown(0))
+            Assert.Empty(shown(1))
+            Assert.Equal({"BM-A/BM-M2"}, shown(2))
+            Assert.Empty(shown(3))
+            Assert.Equal({"BM-A/BM-M1", "BM-B/BM-M1"}, shown(4))
+        Finally
+            Connect.Execute("DELETE FROM MARK_Diem_TC WHERE ID_sv = N'BM-SV1'")
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'BM-SV1'")
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
