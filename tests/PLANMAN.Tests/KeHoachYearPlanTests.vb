@@ -125,4 +125,45 @@ Public Class KeHoachYearPlanTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' The subject plans grouped by subject, then by class; the plan grid widened over the side panel and narrowed back;
+    ' the side panel's lecturers: all of them, then only those of the focused subject's department.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_GroupsThePlans_WidensTheGrid_AndListsTheSubjectsLecturers()
+        Const namHoc As String = "2022-2023"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'BM xem')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'XV-GV1', N'XV-GV1', N'GV bộ môn', " & idBm & ", 1), (N'XV-GV2', N'XV-GV2', N'GV khác', NULL, 1)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'XV-LOP', 22, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XV-M1', N'Môn xem', " & idBm & ")")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), groups As New List(Of String), lecturers As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen)
+                Dim view = frm.grvDanhSach
+                For Each bar In {frm.btnGroupTheoMon, frm.btnGroupTheoLop}
+                    bar.PerformClick()
+                    groups.Add(String.Join(",", view.GroupedColumns.Select(Function(c) c.FieldName)))
+                Next
+                frm.btnFull.PerformClick()
+                Assert.False(frm.SplitContainerControl1.Panel2.Visible)
+                frm.btnSmall.PerformClick()
+                Assert.True(frm.SplitContainerControl1.Panel2.Visible)
+                view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).Single(Function(h) CInt(view.GetRowCellValue(h, "ID_kh_mon")) = idKhMon)
+                For Each own In {False, True}
+                    frm.chkGiaoVien.Checked = own
+                    lecturers.Add(String.Join(",", CType(frm.grcGiaoVien.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Ma_cb"))).Where(Function(m) m.StartsWith("XV-")).OrderBy(Function(m) m)))
+                Next
+            End Using
+            Assert.Equal({"Ky_hieu", "Ten_lop"}, groups)
+            Assert.Equal({"XV-GV1,XV-GV2", "XV-GV1"}, lecturers)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb IN (N'XV-GV1', N'XV-GV2')")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
