@@ -166,4 +166,42 @@ Public Class KeHoachYearPlanTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' The lesson types the plan grid shows: a type dragged into the chosen list of "Thiết lập thành phần môn" and saved
+    ' gets its columns shown; the total-periods switch shows the totals instead and is kept as the screen's setting.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ShowsTheChosenLessonTypes_OrTheTotalPeriods()
+        Const namHoc As String = "2024-2025"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TP-LOP', 24, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TP-M1', N'Môn thành phần')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), shown As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim t = TryCast(d, Plan_KeHoachMonLuaChonThanhPhanMon)
+                                                       If t Is Nothing Then Return
+                                                       t.grvDanhMuc.FocusedRowHandle = Enumerable.Range(0, t.grvDanhMuc.DataRowCount).Single(Function(h) CStr(t.grvDanhMuc.GetRowCellValue(h, "Loai_tiet")) = "Tich_hop")
+                                                       GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t.grcDanhSach,
+                                                           {New DragEventArgs(New DataObject(t.grvDanhMuc.GetFocusedDataRow()), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+                                                       t.btnCapNhat.PerformClick()
+                                                   End Sub)
+                Dim visible = Function() String.Join(",", {"Tich_hop", "Tich_hop_con_lai", "Tong_tiet"}.Where(Function(f) frm.grvDanhSach.Columns(f).Visible))
+                frm.barThietLapThongTinThanhPhanMon.PerformClick()
+                shown.Add(visible())
+                frm.tsTuyChinhTongTiet.IsOn = True
+                shown.Add(visible())
+            End Using
+            Assert.Equal({"Tich_hop,Tich_hop_con_lai", "Tong_tiet"}, shown)
+            Assert.Equal("1", CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM dmThamSoHeThong WHERE ID_tham_so = N'isXepKeHoachMonTheoTongTiet'")))
+        Finally
+            Connect.Execute("UPDATE dmThamSoHeThong SET Gia_tri = N'0' WHERE ID_tham_so = N'isXepKeHoachMonTheoTongTiet'")
+            Connect.Execute("DELETE FROM Plan_KeHoachMonLuaChonThanhPhanMon WHERE Loai_tiet = N'Tich_hop'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
