@@ -204,4 +204,74 @@ Public Class KeHoachYearPlanTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' "Thiết lập các trường thông tin sử dụng": the screen lists its columns for the user; a caption changed and a column
+    ' switched off there and saved are applied to the plan grid.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_AppliesTheUsersColumnSettings()
+        Const namHoc As String = "2020-2021"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TT-LOP', 20, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TT-M1', N'Môn trường')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30)")
+        Dim lastId = CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM PLAN_ThietLapThongTinKeHoachMonFieldName"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim t = TryCast(d, lorlaVia_ChuongTrinhDaoTaoFieldName)
+                                                       If t Is Nothing Then Return
+                                                       Dim v = t.grvDanhSach
+                                                       Dim row = Function(f As String) Enumerable.Range(0, v.DataRowCount).Single(Function(h) CStr(v.GetRowCellValue(h, "FieldName")) = f)
+                                                       v.SetRowCellValue(row("Ten_mon"), "Caption", "Học phần")
+                                                       v.SetRowCellValue(row("Ky_hieu"), "isActive", False)
+                                                       t.btnLuu.PerformClick()
+                                                   End Sub)
+                frm.barThietLapCacTruongThongTinSuDung.PerformClick()
+                Assert.Equal("Học phần", frm.grvDanhSach.Columns("Ten_mon").Caption)
+                Assert.False(frm.grvDanhSach.Columns("Ky_hieu").Visible)
+                Assert.True(frm.grvDanhSach.Columns("Ten_lop").Visible)
+            End Using
+            Assert.Equal(3, seen.Count)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ThietLapThongTinKeHoachMonFieldName WHERE ID > " & lastId)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' "Hiển thị kế hoạch lớp": the class's year-plan symbol shows in its weeks without periods; switched off (and kept
+    ' as the setting) the reloaded grid leaves them empty.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ShowsOrHidesTheClassesYearPlanInTheWeeks()
+        Const namHoc As String = "2018-2019"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'HL-LOP', 18, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'HL-M1', N'Môn hiện lớp')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30)")
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'Ξ', N'Thi hiện lớp')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & idKyHieu & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), cells As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen)
+                Dim cell = Function() CType(frm.grvDanhSach.DataSource, DataView).Table.Select("ID_kh_mon = " & idKhMon)(0)("T." & plan(2)).ToString()
+                cells.Add(cell())
+                frm.tsHienThiKeHoachLop.Checked = False
+                cells.Add(cell())
+            End Using
+            Assert.Equal({"Ξ", ""}, cells)
+            Assert.Equal("0", CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM dmThamSoHeThong WHERE ID_tham_so = N'isChoPhepHienThiKeHoachLop'")))
+        Finally
+            Connect.Execute("UPDATE dmThamSoHeThong SET Gia_tri = N'1' WHERE ID_tham_so = N'isChoPhepHienThiKeHoachLop'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
