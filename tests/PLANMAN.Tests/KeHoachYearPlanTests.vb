@@ -274,4 +274,27 @@ Public Class KeHoachYearPlanTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' "Chọn tất cả" on the subject-plan screen ticks the plans the subject filter shows, and only those.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_TicksThePlansOfTheFilteredSubject()
+        Const namHoc As String = "2016-2017"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'CT-LOP', 16, 0)")
+        Dim mons = {"CT-M1", "CT-M2"}.Select(Function(t) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & t & "', N'Môn " & t & "')")).ToArray()
+        Dim kms = mons.Select(Function(m) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & m & ", 1, N'" & namHoc & "', 30)")).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen)
+                frm.luID_mon.EditValue = mons(0)
+                frm.chkChonTatCa.Checked = True
+                Assert.Equal({"CT-M1"}, CType(frm.grvDanhSach.DataSource, DataView).Table.Rows.Cast(Of DataRow).Where(Function(r) True.Equals(r("Chon"))).Select(Function(r) CStr(r("Ky_hieu"))))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
