@@ -166,8 +166,17 @@ Public Class KeHoachYearPlanTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
-    ' The lesson types the plan grid shows: a type dragged into the chosen list of "Thiết lập thành phần môn" and saved
-    ' gets its columns shown; the total-periods switch shows the totals instead and is kept as the screen's setting.
+    ' A lesson type dragged from the catalogue (danhMuc) into the chosen list (danhSach) of a set-up dialog, then saved.
+    Private Shared Sub ChooseLessonType(danhMuc As DevExpress.XtraGrid.Views.Grid.GridView, danhSach As Control, save As DevExpress.XtraEditors.SimpleButton, type As String)
+        danhMuc.FocusedRowHandle = Enumerable.Range(0, danhMuc.DataRowCount).Single(Function(h) CStr(danhMuc.GetRowCellValue(h, "Loai_tiet")) = type)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(danhSach,
+            {New DragEventArgs(New DataObject(danhMuc.GetFocusedDataRow()), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+        save.PerformClick()
+    End Sub
+
+    ' The lesson types: one dragged into the chosen list of "Thiết lập thành phần môn" and saved gets its columns shown
+    ' in the plan grid; one chosen in "Thiết lập tổng tiết" is saved as part of the total; the total-periods switch shows
+    ' the totals instead of the types and is kept as the screen's setting.
     <Fact>
     Public Sub KeHoachMonChiTiet_ShowsTheChosenLessonTypes_OrTheTotalPeriods()
         Const namHoc As String = "2024-2025"
@@ -180,30 +189,35 @@ Public Class KeHoachYearPlanTests
             Dim seen As New List(Of String), shown As New List(Of String)
             Using frm = PlanTests.OpenTermPlan(namHoc, seen),
                   answer = PlanTests.OnModal(seen, Sub(d)
-                                                       Dim t = TryCast(d, Plan_KeHoachMonLuaChonThanhPhanMon)
-                                                       If t Is Nothing Then Return
-                                                       t.grvDanhMuc.FocusedRowHandle = Enumerable.Range(0, t.grvDanhMuc.DataRowCount).Single(Function(h) CStr(t.grvDanhMuc.GetRowCellValue(h, "Loai_tiet")) = "Tich_hop")
-                                                       GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(t.grcDanhSach,
-                                                           {New DragEventArgs(New DataObject(t.grvDanhMuc.GetFocusedDataRow()), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
-                                                       t.btnCapNhat.PerformClick()
+                                                       If TypeOf d Is Plan_KeHoachMonLuaChonThanhPhanMon Then
+                                                           Dim t = CType(d, Plan_KeHoachMonLuaChonThanhPhanMon)
+                                                           ChooseLessonType(t.grvDanhMuc, t.grcDanhSach, t.btnCapNhat, "Tich_hop")
+                                                       ElseIf TypeOf d Is Plan_KeHoachMonLuaChonTongTiet Then
+                                                           Dim t = CType(d, Plan_KeHoachMonLuaChonTongTiet)
+                                                           ChooseLessonType(t.grvDanhMuc, t.grcDanhSach, t.btnCapNhat, "Tu_hoc")
+                                                       End If
                                                    End Sub)
                 Dim visible = Function() String.Join(",", {"Tich_hop", "Tich_hop_con_lai", "Tong_tiet"}.Where(Function(f) frm.grvDanhSach.Columns(f).Visible))
                 frm.barThietLapThongTinThanhPhanMon.PerformClick()
                 shown.Add(visible())
+                frm.barThietLapThongTinTongTiet.PerformClick()
                 frm.tsTuyChinhTongTiet.IsOn = True
                 shown.Add(visible())
             End Using
             Assert.Equal({"Tich_hop,Tich_hop_con_lai", "Tong_tiet"}, shown)
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM Plan_KeHoachMonLuaChonTongTiet WHERE Loai_tiet = N'Tu_hoc'")))
             Assert.Equal("1", CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM dmThamSoHeThong WHERE ID_tham_so = N'isXepKeHoachMonTheoTongTiet'")))
         Finally
             Connect.Execute("UPDATE dmThamSoHeThong SET Gia_tri = N'0' WHERE ID_tham_so = N'isXepKeHoachMonTheoTongTiet'")
             Connect.Execute("DELETE FROM Plan_KeHoachMonLuaChonThanhPhanMon WHERE Loai_tiet = N'Tich_hop'")
+            Connect.Execute("DELETE FROM Plan_KeHoachMonLuaChonTongTiet WHERE Loai_tiet = N'Tu_hoc'")
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
     ' "Thiết lập các trường thông tin sử dụng": the screen lists its columns for the user; a caption changed and a column
     ' switched off there and saved are applied to the plan grid.
     <Fact>
