@@ -166,9 +166,10 @@ Public Class KeHoachYearPlanTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
-    ' A lesson type dragged from the catalogue (danhMuc) into the chosen list (danhSach) of a set-up dialog, then saved.
-    Private Shared Sub ChooseLessonType(danhMuc As DevExpress.XtraGrid.Views.Grid.GridView, danhSach As Control, save As DevExpress.XtraEditors.SimpleButton, type As String)
-        danhMuc.FocusedRowHandle = Enumerable.Range(0, danhMuc.DataRowCount).Single(Function(h) CStr(danhMuc.GetRowCellValue(h, "Loai_tiet")) = type)
+    ' The catalogue row (of danhMuc) whose field is value, dragged into the chosen list (danhSach) of a set-up dialog; then
+    ' the dialog's save button.
+    Private Shared Sub DropAndSave(danhMuc As DevExpress.XtraGrid.Views.Grid.GridView, danhSach As Control, save As DevExpress.XtraEditors.SimpleButton, field As String, value As String)
+        danhMuc.FocusedRowHandle = Enumerable.Range(0, danhMuc.DataRowCount).Single(Function(h) CStr(danhMuc.GetRowCellValue(h, field)) = value)
         GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(danhSach,
             {New DragEventArgs(New DataObject(danhMuc.GetFocusedDataRow()), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
         save.PerformClick()
@@ -191,10 +192,10 @@ Public Class KeHoachYearPlanTests
                   answer = PlanTests.OnModal(seen, Sub(d)
                                                        If TypeOf d Is Plan_KeHoachMonLuaChonThanhPhanMon Then
                                                            Dim t = CType(d, Plan_KeHoachMonLuaChonThanhPhanMon)
-                                                           ChooseLessonType(t.grvDanhMuc, t.grcDanhSach, t.btnCapNhat, "Tich_hop")
+                                                           DropAndSave(t.grvDanhMuc, t.grcDanhSach, t.btnCapNhat, "Loai_tiet", "Tich_hop")
                                                        ElseIf TypeOf d Is Plan_KeHoachMonLuaChonTongTiet Then
                                                            Dim t = CType(d, Plan_KeHoachMonLuaChonTongTiet)
-                                                           ChooseLessonType(t.grvDanhMuc, t.grcDanhSach, t.btnCapNhat, "Tu_hoc")
+                                                           DropAndSave(t.grvDanhMuc, t.grcDanhSach, t.btnCapNhat, "Loai_tiet", "Tu_hoc")
                                                        End If
                                                    End Sub)
                 Dim visible = Function() String.Join(",", {"Tich_hop", "Tich_hop_con_lai", "Tong_tiet"}.Where(Function(f) frm.grvDanhSach.Columns(f).Visible))
@@ -309,6 +310,39 @@ Public Class KeHoachYearPlanTests
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
             PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+    ' The naming rules of credit classes and of their codes: a part dragged into each rule's list is kept, numbered by
+    ' Save, and shown in the rule's formula.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_SetsTheCreditClassNamingRules()
+        Dim last = {"PLAN_QuyDinhTenLopTinChi_TC", "PLAN_QuyDinhKyHieuLopTinChi_TC"}.Select(Function(t) CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM " & t))).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), formulas As New List(Of String)
+            Using frm As New frmKeHoachMonChiTietList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is lorlaVia_QuyDinhTenLopTinChi Then
+                                                           Dim t = CType(d, lorlaVia_QuyDinhTenLopTinChi)
+                                                           DropAndSave(t.grvDanhMuc, t.grcDanhSach, t.btnLuu, "Thanh_phan", "Ten_lop")
+                                                           formulas.Add(t.txtCongThuc.Text)
+                                                       ElseIf TypeOf d Is lorlaVia_QuyDinhKyHieuLopTinChi Then
+                                                           Dim t = CType(d, lorlaVia_QuyDinhKyHieuLopTinChi)
+                                                           DropAndSave(t.grvDanhMuc, t.grcDanhSach, t.btnLuu, "Thanh_phan", "Nam_hoc2")
+                                                           formulas.Add(t.txtCongThuc.Text)
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.btnThietLapQuyTacDatTenLopTinChi.PerformClick()
+                frm.btnThietLapQuyTacDatTenKyHieuLopTinChi.PerformClick()
+            End Using
+            Assert.Equal(4, seen.Count)
+            Assert.EndsWith("Tên lớp", formulas(0))
+            Assert.EndsWith("Năm học (2 chữ số cuối)", formulas(1))
+            Assert.Equal({"Ten_lop", "Nam_hoc2"}, {"PLAN_QuyDinhTenLopTinChi_TC", "PLAN_QuyDinhKyHieuLopTinChi_TC"}.Select(Function(t, i) CStr(Connect.ExecuteScalar("SELECT Thanh_phan FROM " & t & " WHERE ID > " & last(i) & " AND STT = (SELECT COUNT(*) - 1 FROM " & t & ")"))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_QuyDinhTenLopTinChi_TC WHERE ID > " & last(0))
+            Connect.Execute("DELETE FROM PLAN_QuyDinhKyHieuLopTinChi_TC WHERE ID > " & last(1))
         End Try
     End Sub
 End Class
