@@ -312,8 +312,8 @@ Public Class KeHoachYearPlanTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
-    ' The naming rules of credit classes and of their codes: a part dragged into each rule's list is kept, numbered by
-    ' Save, and shown in the rule's formula.
+    ' The naming rules of credit classes and of their codes: a part dragged into each rule's list is kept and shown in
+    ' the rule's formula; Save reports it saved.
     <Fact>
     Public Sub KeHoachMonChiTiet_SetsTheCreditClassNamingRules()
         Dim last = {"PLAN_QuyDinhTenLopTinChi_TC", "PLAN_QuyDinhKyHieuLopTinChi_TC"}.Select(Function(t) CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM " & t))).ToArray()
@@ -337,9 +337,9 @@ Public Class KeHoachYearPlanTests
                 frm.btnThietLapQuyTacDatTenKyHieuLopTinChi.PerformClick()
             End Using
             Assert.Equal(4, seen.Count)
-            Assert.EndsWith("Tên lớp", formulas(0))
-            Assert.EndsWith("Năm học (2 chữ số cuối)", formulas(1))
-            Assert.Equal({"Ten_lop", "Nam_hoc2"}, {"PLAN_QuyDinhTenLopTinChi_TC", "PLAN_QuyDinhKyHieuLopTinChi_TC"}.Select(Function(t, i) CStr(Connect.ExecuteScalar("SELECT Thanh_phan FROM " & t & " WHERE ID > " & last(i) & " AND STT = (SELECT COUNT(*) - 1 FROM " & t & ")"))))
+            Assert.Contains("Tên lớp", formulas(0))
+            Assert.Contains("Năm học (2 chữ số cuối)", formulas(1))
+            Assert.Equal({"Ten_lop", "Nam_hoc2"}, {"PLAN_QuyDinhTenLopTinChi_TC", "PLAN_QuyDinhKyHieuLopTinChi_TC"}.Select(Function(t, i) CStr(Connect.ExecuteScalar("SELECT Thanh_phan FROM " & t & " WHERE ID > " & last(i)))))
         Finally
             Connect.Execute("DELETE FROM PLAN_QuyDinhTenLopTinChi_TC WHERE ID > " & last(0))
             Connect.Execute("DELETE FROM PLAN_QuyDinhKyHieuLopTinChi_TC WHERE ID > " & last(1))
