@@ -109,7 +109,7 @@ TiepTheoMon:
                     dtv.Item(I)("Chon") = False
                     Dim mID_dot_thi_du_kien As Integer = dtv.Item(I)("ID_dot_thi_du_kien")
                     If mLstTOChucThi.Contains(mID_dot_thi_du_kien) Then
-                        dtv.Item(I)("isGen") = True
+                        dtv.Item(I)("isGen") = False
                     End If
                 Next
             End If

@@ -77,6 +77,14 @@ Public Class ExamRoomDivisionTests
         Return NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & dot & ", N'990051', 0, 0, N'" & name & "', " & siSo & ")")
     End Function
 
+    ' The subject generated into the exam organisation with one room (and unlocked since); returns the organisation's room.
+    Private Shared Function Generated(dot As Integer, year As Integer) As Integer
+        Dim r1 = Room(dot, "P 1", 3)
+        Connect.Execute("INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, isLock, isGen) VALUES (" & dot & ", N'990051', 0, 0, 0, 1)")
+        Dim thi = NewId("INSERT INTO MARK_TochucThi_TC (ID_dot_thi, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & dot & ", 990051, 2, N'" & year & "-" & (year + 1) & "')")
+        Return NewId("INSERT INTO MARK_ToChucThiPhong_TC (ID_thi_main, ID_dot_thi_phong, Ten_phong) VALUES (" & thi & ", " & r1 & ", N'P 1')")
+    End Function
+
     ' The candidates placed in the period's rooms: "room/student:number" with the column given.
     Private Shared Function Placed(dot As Integer, Optional extra As String = "''") As String()
         Return Connect.SelectTable("SELECT p.Ten_phong, s.Ma_sv, t.SBD, " & extra & " FROM TCT_DotThi_ThiSinh t JOIN TCT_DotThi_Phong p ON p.ID_dot_thi_phong = t.ID_dot_thi_phong JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE p.ID_dot_thi = " & dot & " ORDER BY s.Ma_sv").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("", r(0), "/", r(1), ":", r(2), r(3))).ToArray()
@@ -215,13 +223,10 @@ Public Class ExamRoomDivisionTests
         Dim year As Integer = Date.Today.Year + 4
         Dim dot = Data(year)
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "ercapnhat_" & Guid.NewGuid().ToString("N") & ".xlsx")
-        Dim r1 = Room(dot, "P 1", 3)
-        Connect.Execute("UPDATE TCT_DotThi_Phong SET ID_phong = 990, Ngay_thi = '" & year & "-12-10', Tu_tiet = 86, So_tiet = 2, ID_cb_coi_thi1 = N'ER-CB1' WHERE ID_dot_thi_phong = " & r1 & vbCrLf &
+        Dim phong = Generated(dot, year)
+        Connect.Execute("UPDATE TCT_DotThi_Phong SET ID_phong = 990, Ngay_thi = '" & year & "-12-10', Tu_tiet = 86, So_tiet = 2, ID_cb_coi_thi1 = N'ER-CB1' WHERE ID_dot_thi = " & dot & vbCrLf &
                         "UPDATE TCT_DotThi_Mon SET ID_hinh_thuc = 3 WHERE ID_dot_thi = " & dot & vbCrLf &
-                        "INSERT INTO dmGioThi (Tiet, Gio_bat_dau) VALUES (86, N'9 giờ 30')" & vbCrLf &
-                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, isLock, isGen) VALUES (" & dot & ", N'990051', 0, 0, 1, 1)")
-        Dim thi = NewId("INSERT INTO MARK_TochucThi_TC (ID_dot_thi, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & dot & ", 990051, 2, N'" & year & "-" & (year + 1) & "')")
-        Dim phong = NewId("INSERT INTO MARK_ToChucThiPhong_TC (ID_thi_main, ID_dot_thi_phong, Ten_phong) VALUES (" & thi & ", " & r1 & ", N'P 1')")
+                        "INSERT INTO dmGioThi (Tiet, Gio_bat_dau) VALUES (86, N'9 giờ 30')")
         Try
             Using frm = Open(year, dot)
                 frm.grvDanhSach.SetRowCellValue(0, "Chon", True)
@@ -232,6 +237,25 @@ Public Class ExamRoomDivisionTests
             Assert.True(IO.File.Exists(file))
         Finally
             IO.File.Delete(file)
+            Remove(dot)
+        End Try
+    End Sub
+
+    ' Withdrawing the ticked generated subjects deletes their exam organisation and shows them as no longer generated.
+    <Fact>
+    Public Sub WithdrawsTheTickedGeneratedSubjects()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dot = Data(year)
+        Generated(dot, year)
+        Try
+            Using frm = Open(year, dot)
+                frm.grvDanhSach.SetRowCellValue(0, "Chon", True)
+                DirectoryScreenTests.Steps(Sub() frm.btnThuHoiToChucThiNhieu.PerformClick(), "Yes,OK")
+                Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_TochucThi_TC WHERE ID_dot_thi = " & dot)))
+                Assert.False(CBool(Connect.ExecuteScalar("SELECT isGen FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot)))
+                Assert.False(CBool(frm.grvDanhSach.GetRowCellValue(0, "isGen")))
+            End Using
+        Finally
             Remove(dot)
         End Try
     End Sub
