@@ -105,7 +105,7 @@ Public Class ExamRoomDivisionTests
         Return String.Join(",", Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & " ORDER BY Ten_phong").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
     End Function
 
-    ' The ticked subject divided into the typed number of rooms; both rooms ticked and deleted leave none.
+    ' The ticked subject divided into the typed number of rooms; a room's note saved; all rooms ticked and deleted leave none.
     <Fact>
     Public Sub DividesTheTickedSubjectsIntoTheTypedNumberOfRooms_AndDeletesTheTickedRooms()
         Dim year As Integer = Date.Today.Year + 4
@@ -118,12 +118,58 @@ Public Class ExamRoomDivisionTests
                 Refocus(frm)
                 Dim view = frm.grvDanhSachPhong
                 Assert.Equal(2, view.RowCount)
-                For h = 0 To view.RowCount - 1
-                    view.SetRowCellValue(h, "Chon", True)
-                Next
+                ' a room's note typed in its cell is saved once confirmed
+                DirectoryScreenTests.Steps(Sub() view.SetRowCellValue(0, "Ghi_chu", "Phòng máy"), "Yes")
+                Assert.Equal("Phòng máy", Connect.ExecuteScalar("SELECT Ghi_chu FROM TCT_DotThi_Phong WHERE Ten_phong = N'P 1' AND ID_dot_thi = " & dot))
+                frm.chkChonTatCaPhong.Checked = True
                 DirectoryScreenTests.Steps(Sub() frm.btnXoaNhieu.PerformClick(), "Yes,OK")
                 Assert.Equal("", Rooms(dot))
                 Assert.Equal(0, view.RowCount)
+            End Using
+        Finally
+            Remove(dot)
+        End Try
+    End Sub
+
+    ' The list's filters: students barred from the subject left out of its total; only subjects with a room below the typed size.
+    <Fact>
+    Public Sub FiltersTheBarredStudentsAndTheSubjectsWithASmallerRoom()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dot = Data(year)
+        Room(dot, "P 1", 3)
+        Connect.Execute("INSERT INTO STU_DanhSachKhongThi (Hoc_ky, Nam_hoc, ID_mon, ID_sv) VALUES (2, N'" & year & "-" & (year + 1) & "', 990051, N'00000000-0000-0000-0000-0000000000d2')")
+        Try
+            Using frm = Open(year, dot)
+                Dim view = frm.grvDanhSach
+                Assert.Equal(3, CInt(view.GetRowCellValue(0, "Tong_so")))
+                frm.chkLocSinhVienKhongDuDieuKienDuThi.Checked = True
+                Assert.Equal(2, CInt(view.GetRowCellValue(0, "Tong_so")))
+                frm.nrSiSoDuKienToiDaTrongPhongThi.Value = 3
+                frm.chkLocSiSoDuKienToiDa.Checked = True
+                Assert.Equal(0, view.RowCount)
+                frm.nrSiSoDuKienToiDaTrongPhongThi.Value = 4
+                Assert.Equal(1, view.RowCount)
+            End Using
+        Finally
+            Remove(dot)
+        End Try
+    End Sub
+
+    ' Deleting the ticked (all) subjects' plans: the list makes each a fresh, unlocked plan again from the period's subjects.
+    <Fact>
+    Public Sub DeletesTheTickedSubjectsPlans_WhichStartAgainUnlocked()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dot = Data(year)
+        Dim plan = NewId("INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, isLock, So_luong_phong) VALUES (" & dot & ", N'990051', 0, 0, 1, 4)")
+        Try
+            Using frm = Open(year, dot)
+                Assert.True(CBool(frm.grvDanhSach.GetRowCellValue(0, "isLock")))
+                frm.chkChonAllLop.Checked = True
+                frm.btnXoaMon.PerformClick()
+                Dim row = Connect.SelectTable("SELECT ID_dot_thi_du_kien, isLock, So_luong_phong FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot).Rows.Cast(Of DataRow)().Single()
+                Assert.NotEqual(plan, CInt(row(0)))
+                Assert.Equal({False, True}, {CBool(row(1)), CInt(row(2)) = 0})
+                Assert.False(CBool(frm.grvDanhSach.GetRowCellValue(0, "isLock")))
             End Using
         Finally
             Remove(dot)
