@@ -67,12 +67,6 @@ Public Class ExamRoomDivisionTests
         Return frm
     End Function
 
-    ' The subject row focused again (the grid keeps its focus when the list is reloaded), which lists its rooms.
-    Private Shared Sub Refocus(frm As lorlaVia_ChiaSoLuongPhong)
-        frm.grvDanhSach.FocusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle
-        frm.grvDanhSach.FocusedRowHandle = 0
-    End Sub
-
     Private Shared Function Room(dot As Integer, name As String, siSo As Integer) As Integer
         Return NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & dot & ", N'990051', 0, 0, N'" & name & "', " & siSo & ")")
     End Function
@@ -115,7 +109,6 @@ Public Class ExamRoomDivisionTests
                 frm.grvDanhSach.SetRowCellValue(0, "Chon", True)
                 DirectoryScreenTests.Steps(Sub() frm.btnChiaTheoSoPhongTichNhieu.PerformClick(), "Yes,OK=2")
                 Assert.Equal("P 1:2,P 2:1", Rooms(dot))
-                Refocus(frm)
                 Dim view = frm.grvDanhSachPhong
                 Assert.Equal(2, view.RowCount)
                 ' a room's note typed in its cell is saved once confirmed

@@ -323,7 +323,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             If RowCountInternal() > 0 AndAlso Not IsLookUpView Then _focused = FirstFocusableHandle()
             If Host IsNot Nothing Then Host.SyncAll()
             RaiseOther(4, EventArgs.Empty)
-            If old <> _focused Then OnFocusedRowChanged(old, _focused)
+            ' A new source moves focus to another row even when its number is unchanged.
+            If old <> _focused OrElse _focused <> GridControl.InvalidRowHandle Then OnFocusedRowChanged(old, _focused)
         End Sub
 
         ''' Stops listening to the data source (the grid is disposed); raises no events.
