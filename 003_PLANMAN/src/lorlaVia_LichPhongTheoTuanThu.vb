@@ -36,8 +36,10 @@ Public Class lorlaVia_LichPhongTheoTuanThu
     ''' values.
     ''' </summary>
     Private Sub lorlaVia_LichPhongTheoTuanThu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim hoc_ky = mHoc_ky, nam_hoc = mNam_hoc
         mdlCommon.FillLuHocKy(luHocKy)
         mdlCommon.FillLuNamHoc(luNamHoc)
+        mHoc_ky = hoc_ky : mNam_hoc = nam_hoc
         If mHoc_ky > 0 Then
             luHocKy.EditValue = mHoc_ky
         End If

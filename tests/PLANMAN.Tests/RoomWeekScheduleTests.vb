@@ -12,8 +12,8 @@ Public Class RoomWeekScheduleTests
     End Function
 
     ' Week 1 of 2029 runs Monday 3 to Sunday 9 September. The room holds the credit session of TimetableScreenTests
-    ' (Tuesday, periods 1-3), a loan from Thursday to Friday (periods 4-5) and an exam on Saturday (period 2). The user
-    ' picks the year, term and week (the screen's preset from its caller gives way to the lists' defaults).
+    ' (Tuesday, periods 1-3), a loan from Thursday to Friday (periods 4-5) and an exam on Saturday (period 2). The year,
+    ' term, round and week come from the caller (the lists' defaults must not take their place).
     <Fact>
     Public Sub Tai_ShowsTheRoomsPeriodsInUseOnEachDay_Xuat_SavesThem()
         Dim ids = TimetableGridTests.MakePlan(2029)
@@ -31,10 +31,6 @@ Public Class RoomWeekScheduleTests
             Assert.True(Program.SignIn("admin"))
             Using answer As New TimetableGridTests.Modals(Function(f) SaveTo(f, file)), frm As New lorlaVia_LichPhongTheoTuanThu(1, "2029-2030", tc(0), 1)
                 frm.Show()
-                frm.luNamHoc.EditValue = 2029
-                frm.luDot.EditValue = tc(0)
-                frm.luTuTuan.EditValue = 1
-                frm.luDenTuan.EditValue = 1
                 frm.btnTai.PerformClick()
                 Assert.Equal("", String.Join("; ", answer.Seen))
                 Dim v = frm.grvDanhSach
