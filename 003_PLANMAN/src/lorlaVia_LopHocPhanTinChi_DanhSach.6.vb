@@ -79,7 +79,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 'Tao cap tiet lop thuc hanh
                 For i As Integer = 0 To myView_TH.Count - 1
                     ' Only practice classes ticked in the "Chon" column get new slots.
-                    If myView_TH(i).Item("Chon") = True Then
+                    If myView_TH(i).Item("Chon") = 1 Then
                         Dim ID_lop_tc As Integer = myView_TH(i).Item("ID_lop_tc")
                         ' Tag 1 means the period-count dialog was confirmed. Any other value
                         ' leaves every checked class unchanged.
