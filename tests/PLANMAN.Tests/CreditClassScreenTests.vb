@@ -60,4 +60,29 @@ Public Class CreditClassScreenTests
                 Assert.Equal(3, Count("PLAN_SukiensTinChi_TC WHERE Thu = 3 AND ID_phong = " & k("phong") & " AND ID_lop_tc = " & k("A1")))
             End Sub)
     End Sub
+
+    ' The scope by class (dialog lorlaVia_PhamViDangKyLop): the class picked in the tree is opened to the ticked credit class.
+    <Fact>
+    Public Sub DistributingByClass_OpensTheTickedCreditClassToThePickedClass()
+        Dim cn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'TC-CN') SELECT @@IDENTITY"))
+        Try
+            Run(Sub(f)
+                    Dim d = TryCast(f, lorlaVia_PhamViDangKyLop)
+                    If d Is Nothing Then Return
+                    d.trvLop.FocusANode("TC-Lớp")
+                    Dim v = CType(d.grvHocPhan.DataSource, DataView)
+                    v.Cast(Of DataRowView)().Single(Function(r) CStr(r("Ten_lop_hp")) = "TC-B")("Chon") = True
+                    d.cmdAdd.PerformClick()
+                    Assert.Equal(1, d.grvHocPhanChon.RowCount)
+                End Sub,
+                Sub(frm, k)
+                    Connect.Execute("UPDATE STU_Lop SET ID_khoa = 0, ID_dt = 0, ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & k("lop"))
+                    frm.cmdPhanBoLopTinChi_TheoLop.PerformClick()
+                    Assert.Equal({k("B")}, Connect.SelectTable("SELECT ID_lop_tc FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & k("lop")).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+                    Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & k("lop"))
+                End Sub)
+        Finally
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
+        End Try
+    End Sub
 End Class
