@@ -85,4 +85,88 @@ Public Class CreditClassScreenTests
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
         End Try
     End Sub
+
+    Private Const GV As String = "E0000000-0000-0000-0000-0000000000E1"
+
+    Private Shared Function Id(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' Opens menu 305 on a term of its own (the "Mở" dialog, then "Xem"): subject KG-M1 of a department of no faculty (as the
+    ' administrator), its credit class KG-M1-01 with one session, open to class KG-Lớp (level 1, major KG-CN); lecturer GV of
+    ' the department. Other dialogs go to act; job gets the screen, the keys and the dialogs seen.
+    Private Shared Sub Run305(act As Action(Of Form), job As Action(Of lorlaVia_KeHoachGiangDay_LopTinCHi, Dictionary(Of String, Integer), ModalForms))
+        Dim y As Integer = Date.Today.Year + 3
+        Dim k As New Dictionary(Of String, Integer)
+        k("ky") = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & y & "-" & (y + 1) & "', 1, '" & y & "-09-03', '" & y & "-12-30')")
+        k("bm") = Id("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn KG', 0)")
+        k("mon") = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'KG-M1', N'Môn kế hoạch', " & k("bm") & ")")
+        k("montc") = Id("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Thuc_hanh, Ky_hieu_lop_tc) VALUES (" & k("mon") & ", " & k("ky") & ", 3, 30, 15, N'KG-M1')")
+        k("ltc") = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, So_sv_min, So_sv_max, Huy_lop) VALUES (" & k("montc") & ", N'KG-M1-01', 1, 20, 60, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & k("ltc") & ", 2, 1, 3, '" & y & "-09-03', '" & y & "-12-16')")
+        k("cn") = Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'KG-CN')")
+        k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Ra_truong) VALUES (N'KG-Lớp', 1, 0, " & y & ", " & k("cn") & ", 0, 0)")
+        Connect.Execute("INSERT INTO PLAN_PhamViDangKyLop_TC (ID_lop_tc, ID_lop) VALUES (" & k("ltc") & ", " & k("lop") & ")")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'" & GV & "', N'KG-GV', N'KG Giảng viên', " & k("bm") & ", 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_KeHoachGiangDay_LopTinCHi(), answer As New ModalForms(
+                Sub(f)
+                    Dim mo = TryCast(f, lorlaVia_MoHocKyDangKy)
+                    If mo Is Nothing Then
+                        If act IsNot Nothing Then act(f)
+                        Return
+                    End If
+                    mo.cmbHoc_ky.SelectedValue = 2
+                    mo.cmbNam_hoc.SelectedValue = y
+                    mo.cmbHoc_ky.SelectedValue = 1
+                    mo.cmbKy_dang_ky.SelectedValue = k("ky")
+                    mo.cmdOpen.PerformClick()
+                End Sub)
+                frm.Show()
+                frm.cmdMo.PerformClick()
+                frm.btnView.PerformClick()
+                job(frm, k, answer)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & k("lop"))
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & k("ltc"))
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc"))
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & k("montc"))
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & k("mon"))
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & GV & "'")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & k("bm"))
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & k("lop"))
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & k("cn"))
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & k("ky"))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClassesOfCohortAndMajor_AreListedInAMessage()
+        Run305(Nothing, Sub(frm, k, answer)
+                            frm.cmbKhoa_hoc.SelectedValue = Date.Today.Year + 3
+                            frm.cmbID_chuyen_nganh.SelectedValue = k("cn")
+                            frm.cmdClass.PerformClick()
+                            Assert.Contains(answer.Seen, Function(s) s.Contains("KG-Lớp"))
+                        End Sub)
+    End Sub
+
+    ' (dialog lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi) the class picked in the tree is opened to the ticked credit class.
+    <Fact>
+    Public Sub DistributingTheCreditClasses_OpensTheTickedOneToThePickedClass()
+        Run305(Sub(f)
+                   Dim d = TryCast(f, lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi)
+                   If d Is Nothing Then Return
+                   d.trvLop.FocusANode("KG-Lớp")
+                   Dim v = CType(d.grvHocPhan.DataSource, DataView)
+                   v.Cast(Of DataRowView)().Single(Function(r) CStr(r("Ten_lop_hp")) = "KG-M1-01")("Chon") = True
+                   d.cmdAdd.PerformClick()
+               End Sub,
+               Sub(frm, k, answer)
+                   Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & k("lop"))
+                   frm.cmdPhanBo_LopTinChi.PerformClick()
+                   Assert.Equal(1, Count("PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & k("ltc") & " AND ID_lop = " & k("lop")))
+               End Sub)
+    End Sub
 End Class
