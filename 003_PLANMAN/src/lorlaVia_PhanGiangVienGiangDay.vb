@@ -490,16 +490,16 @@ Public Class lorlaVia_PhanGiangVienGiangDay
                 If ht.Column = 29 Then
                     fgLop.Item(ht.Row, "ID_CB") = ID_cb
                     fgLop.Item(ht.Row, "Giao_vien") = Ho_ten
-                    SQL = "UPDATE PLAN_LOPTINCHI_TC SET ID_CB=" & CInt(ID_cb) & " WHERE ID_LOP_TC=" & CInt(fgLop.Item(ht.Row, "ID_LOP_TC"))
+                    SQL = "UPDATE PLAN_LOPTINCHI_TC SET ID_CB=N'" & ID_cb & "' WHERE ID_LOP_TC=" & CInt(fgLop.Item(ht.Row, "ID_LOP_TC"))
 
                 ElseIf ht.Column = 30 Then
                     fgLop.Item(ht.Row, "ID_CB2") = ID_cb
                     fgLop.Item(ht.Row, "Giao_vien2") = Ho_ten
-                    SQL = "UPDATE PLAN_LOPTINCHI_TC SET ID_CB2=" & CInt(ID_cb) & " WHERE ID_LOP_TC=" & CInt(fgLop.Item(ht.Row, "ID_LOP_TC"))
+                    SQL = "UPDATE PLAN_LOPTINCHI_TC SET ID_CB2=N'" & ID_cb & "' WHERE ID_LOP_TC=" & CInt(fgLop.Item(ht.Row, "ID_LOP_TC"))
                 ElseIf ht.Column = 31 Then
                     fgLop.Item(ht.Row, "ID_CB3") = ID_cb
                     fgLop.Item(ht.Row, "Giao_vien3") = Ho_ten
-                    SQL = "UPDATE PLAN_LOPTINCHI_TC SET ID_CB3=" & CInt(ID_cb) & " WHERE ID_LOP_TC=" & CInt(fgLop.Item(ht.Row, "ID_LOP_TC"))
+                    SQL = "UPDATE PLAN_LOPTINCHI_TC SET ID_CB3=N'" & ID_cb & "' WHERE ID_LOP_TC=" & CInt(fgLop.Item(ht.Row, "ID_LOP_TC"))
                 End If
                 clsDM.Execute(SQL)
                 Drop = False

@@ -169,4 +169,32 @@ Public Class CreditClassScreenTests
                    Assert.Equal(1, Count("PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & k("ltc") & " AND ID_lop = " & k("lop")))
                End Sub)
     End Sub
+
+    ' (dialog lorlaVia_PhanGiangVienGiangDay, from both buttons) the lecturer dragged from the list onto a class's first or
+    ' second lecturer column is saved as that lecturer of the class.
+    <Fact>
+    Public Sub AssigningLecturers_SavesTheDroppedLecturerOfTheClass()
+        Dim col As Integer = 29
+        Run305(Sub(f)
+                   Dim d = TryCast(f, lorlaVia_PhanGiangVienGiangDay)
+                   If d Is Nothing Then Return
+                   Dim fl = d.fgLop
+                   Dim gv = d.fgGiaoVien, r = Enumerable.Range(gv.Rows.Fixed, gv.Rows.Count - gv.Rows.Fixed).Single(Function(i) CStr(gv(i, "Ho_ten")) = "KG Giảng viên")
+                   ' The drag from the lecturer list (its mouse move starts a system drag that Xvfb cannot end) keeps the lecturer thus.
+                   Dim setField = Sub(name As String, value As Object) GetType(lorlaVia_PhanGiangVienGiangDay).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(d, value)
+                   setField("ID_cb", gv(r, "ID_cb"))
+                   setField("Ho_ten", gv(r, "Ho_ten"))
+                   setField("Drop", True)
+                   Dim lr = Enumerable.Range(fl.Rows.Fixed, fl.Rows.Count - fl.Rows.Fixed).Single(Function(i) CStr(fl(i, "Ten_lop_tc")) = "KG-M1-01")
+                   Dim cell = fl.GetCellRect(lr, col, True)
+                   Dim pt = fl.PointToScreen(New Drawing.Point(cell.X + 2, cell.Y + 2))
+                   GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(fl, {New DragEventArgs(New DataObject("x"), 0, pt.X, pt.Y, DragDropEffects.Copy, DragDropEffects.Copy)})
+               End Sub,
+               Sub(frm, k, answer)
+                   frm.cmdGanGiangVien.PerformClick()
+                   col = 30
+                   frm.cmdGanGiangVienChinh.PerformClick()
+                   Assert.Equal({GV, GV}, Connect.SelectTable("SELECT ID_cb, ID_cb2 FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("ltc")).Rows(0).ItemArray.Select(Function(x) CStr(x)))
+               End Sub)
+    End Sub
 End Class
