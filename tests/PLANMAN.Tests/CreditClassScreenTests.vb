@@ -197,4 +197,33 @@ Public Class CreditClassScreenTests
                    Assert.Equal({GV, GV}, Connect.SelectTable("SELECT ID_cb, ID_cb2 FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("ltc")).Rows(0).ItemArray.Select(Function(x) CStr(x)))
                End Sub)
     End Sub
+
+    ' (dialog lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi) the ticked credit class is opened to the programme of the class
+    ' picked in the tree, and moves to the lower list under that programme's intake and major.
+    <Fact>
+    Public Sub DistributingByMajor_AddsThePickedProgrammeToTheTickedClass()
+        Dim dt = Id("INSERT INTO PLAN_ChuongTrinhDaoTao (Ghi_chu) VALUES (N'CTĐT KG')")
+        Try
+            Run305(Sub(f)
+                       Dim d = TryCast(f, lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi)
+                       If d Is Nothing Then Return
+                       ' The dialog lists on the second pick of the tree (on Windows the tree picks its first node when it shows).
+                       d.TreeViewChuyenNganh1.trvLop.SelectedNode = d.TreeViewChuyenNganh1.trvLop.Nodes(0)
+                       d.TreeViewChuyenNganh1.FocusANode("KG-Lớp")
+                       CType(d.grvHocPhan.DataSource, DataView).Cast(Of DataRowView)().Single(Function(r) CStr(r("Ky_hieu")) = "KG-M1")("Chon") = True
+                       d.cmdAdd.PerformClick()
+                       Dim chosen = CType(d.grvHocPhanChon.DataSource, DataView).Cast(Of DataRowView)().Single(Function(r) CStr(r("Ky_hieu")) = "KG-M1")
+                       Assert.Equal((Date.Today.Year + 3) & "-KGCN", chosen("Chuyen_nganh_dk"))
+                   End Sub,
+                   Sub(frm, k, answer)
+                       Connect.Execute("UPDATE PLAN_ChuongTrinhDaoTao SET ID_chuyen_nganh = " & k("cn") & ", Khoa_hoc = " & (Date.Today.Year + 3) & " WHERE ID_dt = " & dt)
+                       Connect.Execute("UPDATE dmChuyenNganh SET Ma_chuyen_nganh = N'KGCN' WHERE ID_chuyen_nganh = " & k("cn"))
+                       Connect.Execute("UPDATE STU_Lop SET ID_dt = " & dt & " WHERE ID_lop = " & k("lop"))
+                       frm.cmdTheo_CN.PerformClick()
+                       Assert.Equal("0," & dt, Connect.ExecuteScalar("SELECT ID_dts FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("ltc")))
+                   End Sub)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
+        End Try
+    End Sub
 End Class

@@ -330,21 +330,22 @@ Namespace ESS.Bussines
                      "LEFT JOIN dmHe h ON h.ID_he = p.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = p.ID_khoa LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = p.ID_chuyen_nganh WHERE p.ID_mon_tc = @m", P("@m", ID_mon_tc))
         End Function
 
-        ' Subjects of the period open (DaPhanBo) / not open to a programme group (level, intake, major) for its term Ky_thu.
-        Public Function HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach(Ky_dang_ky As Integer, ID_he As Integer, Khoa_hoc As Integer, Ky_thu As Integer, ID_chuyen_nganh As Integer) As DataTable
-            Return PhamViChuyenNganh(Ky_dang_ky, ID_he, Khoa_hoc, Ky_thu, ID_chuyen_nganh, "NOT EXISTS")
+        ' Credit classes of the period whose programme list ID_dts holds (DaPhanBo) / does not hold the programme ID_dt, of the
+        ' subjects of its term Ky_thu (0: any); ID_dts "0" (no programme) where none, as the screen puts it in an IN list.
+        Public Function HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach(Ky_dang_ky As Integer, ID_he As Integer, Khoa_hoc As Integer, Ky_thu As Integer, ID_dt As Integer) As DataTable
+            Return PhamViChuyenNganh(Ky_dang_ky, Ky_thu, ID_dt, "NOT EXISTS")
         End Function
 
-        Public Function HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach_DaPhanBo(Ky_dang_ky As Integer, ID_he As Integer, Khoa_hoc As Integer, Ky_thu As Integer, ID_chuyen_nganh As Integer) As DataTable
-            Return PhamViChuyenNganh(Ky_dang_ky, ID_he, Khoa_hoc, Ky_thu, ID_chuyen_nganh, "EXISTS")
+        Public Function HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach_DaPhanBo(Ky_dang_ky As Integer, ID_he As Integer, Khoa_hoc As Integer, Ky_thu As Integer, ID_dt As Integer) As DataTable
+            Return PhamViChuyenNganh(Ky_dang_ky, Ky_thu, ID_dt, "EXISTS")
         End Function
 
-        Private Function PhamViChuyenNganh(Ky_dang_ky As Integer, ID_he As Integer, Khoa_hoc As Integer, Ky_thu As Integer, ID_chuyen_nganh As Integer, ex As String) As DataTable
-            Return Q("SELECT CAST(0 AS BIT) AS Chon, m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Ky_hieu_lop_tc FROM PLAN_MonTinChi_TC m JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
-                "WHERE m.Ky_dang_ky = @k AND (@ky = 0 OR EXISTS (SELECT 1 FROM PLAN_ChuongTrinhDaoTao d JOIN PLAN_ChuongTrinhDaoTaoChiTiet ct ON ct.ID_dt = d.ID_dt WHERE ct.ID_mon = m.ID_mon AND ct.Ky_thu = @ky " &
-                "AND d.ID_he = @he AND d.Khoa_hoc = @kh AND (@cn = 0 OR d.ID_chuyen_nganh = @cn))) AND " & ex & " (SELECT 1 FROM PLAN_PhamViDangKy_TC p WHERE p.ID_mon_tc = m.ID_mon_tc AND p.ID_he = @he " &
-                "AND p.Khoa_hoc = @kh AND (@cn = 0 OR p.ID_chuyen_nganh = @cn)) ORDER BY dm.Ten_mon",
-                P("@k", Ky_dang_ky), P("@he", ID_he), P("@kh", Khoa_hoc), P("@ky", Ky_thu), P("@cn", ID_chuyen_nganh))
+        Private Function PhamViChuyenNganh(Ky_dang_ky As Integer, Ky_thu As Integer, ID_dt As Integer, ex As String) As DataTable
+            Return Q("SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, ISNULL(NULLIF(l.ID_dts, ''), '0') AS ID_dts, CAST('' AS NVARCHAR(500)) AS Chuyen_nganh_dk, l.Cho_trong AS Con_trong, " &
+                "m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Ky_hieu_lop_tc FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+                "WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 AND (@ky = 0 OR EXISTS (SELECT 1 FROM PLAN_ChuongTrinhDaoTaoChiTiet ct WHERE ct.ID_dt = @dt AND ct.ID_mon = m.ID_mon AND ct.Ky_thu = @ky)) " &
+                "AND " & ex & " (SELECT 1 WHERE CONCAT(',', l.ID_dts, ',') LIKE CONCAT('%,', @dt, ',%')) ORDER BY dm.Ten_mon, l.STT_lop",
+                P("@k", Ky_dang_ky), P("@ky", Ky_thu), P("@dt", ID_dt))
         End Function
 
         Public Sub ThemMoi_ESSPhamViDangKy(o As ESSPhamViDangKy)
