@@ -226,4 +226,35 @@ Public Class CreditClassScreenTests
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
         End Try
     End Sub
+
+    ' The plan's three timetable views (by room, by lecturer, by credit class) open in the main window on the term's session.
+    <Fact>
+    Public Sub TimetableViews_ShowTheTermsSession()
+        Dim room = Id("INSERT INTO dmPhongHoc (So_phong) VALUES (N'KG-P1')")
+        Try
+            Run305(Nothing, Sub(frm, k, answer)
+                                Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_phong = " & room & ", ID_cb = N'" & GV & "' WHERE ID_lop_tc = " & k("ltc"))
+                                frm.btnView.PerformClick()
+                                Dim forms = GetType(lorlaVia_Main).Assembly.GetType("PLANMAN.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+                                Dim main = CType(forms.GetType().GetProperty("lorlaVia_Main").GetValue(forms), Form)
+                                main.Show()
+                                Dim cells = Function(fg As C1.Win.C1FlexGrid.C1FlexGrid) String.Join("|", From r In Enumerable.Range(0, fg.Rows.Count), c In Enumerable.Range(0, fg.Cols.Count) Select CStr(If(fg(r, c), "").ToString))
+                                frm.cmdThongKe_PH.PerformClick()
+                                Using v = main.MdiChildren.OfType(Of lorlaVia_XemThoiKhoaBieuPhongHoc)().Single()
+                                    Assert.Contains("KG-M1-01 - KG-P1 - KG Giảng viên", cells(v.fgPhong))
+                                End Using
+                                frm.cmdThongKe_GV.PerformClick()
+                                Using v = main.MdiChildren.OfType(Of lorlaVia_XemThoiKhoaBieuGiaoVien)().Single()
+                                    Assert.Contains("KG Giảng viên|", cells(v.fgGiaoVien))
+                                End Using
+                                frm.cmdThongKe_LTC.PerformClick()
+                                Using v = main.MdiChildren.OfType(Of lorlaVia_XemThoiKhoaBieuLopTinChi)().Single()
+                                    Assert.Contains("KG-M1-01 - KG-P1", cells(v.fgLopTinChi))
+                                End Using
+                                main.Dispose()
+                            End Sub)
+        Finally
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & room)
+        End Try
+    End Sub
 End Class
