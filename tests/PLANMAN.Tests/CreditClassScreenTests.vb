@@ -18,10 +18,10 @@ Public Class CreditClassScreenTests
     End Function
 
     ' Opens menu 302 on the period, focuses lecture class A, answers the dialogs with act, runs job.
-    Private Shared Sub Run(act As Action(Of Form), job As Action(Of lorlaVia_LopHocPhanTinChi_DanhSach, Dictionary(Of String, Integer)))
+    Private Shared Sub Run(act As Action(Of Form), job As Action(Of lorlaVia_LopHocPhanTinChi_DanhSach, Dictionary(Of String, Integer)), Optional button As String = "")
         Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
         Try
-            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach), answer As New ModalForms(act)
+            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach), answer As New ModalForms(act, button)
                 frm.grvLopTinChiLT_List.FocusedRowHandle = 0
                 frm.grvLopTinChiLT_List.SelectRow(0)
                 job(frm, k)
@@ -59,6 +59,27 @@ Public Class CreditClassScreenTests
                 frm.Add_CapTiet_TH.PerformClick()
                 Assert.Equal(3, Count("PLAN_SukiensTinChi_TC WHERE Thu = 3 AND ID_phong = " & k("phong") & " AND ID_lop_tc = " & k("A1")))
             End Sub)
+    End Sub
+
+    ' (The practice list's menu:) deleting the focused practice group, then the focused practice session.
+    <Fact>
+    Public Sub DeletingThePracticeGroupFromItsMenu_KeepsTheLectureClass()
+        Run(Nothing, Sub(frm, k)
+                         frm.grvLopTinChiTH_List.FocusedRowHandle = 0
+                         frm.Del_Lop_TH.PerformClick()
+                         Assert.Equal(0, Count("PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("A1")))
+                         Assert.Equal(1, Count("PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("A")))
+                     End Sub, "Yes")
+    End Sub
+
+    <Fact>
+    Public Sub DeletingThePracticeSession_KeepsItsGroup()
+        Run(Nothing, Sub(frm, k)
+                         frm.grvLopTinChiTH_List.FocusedRowHandle = 0
+                         frm.Del_CapTiet_TH.PerformClick()
+                         Assert.Equal(0, Count("PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1")))
+                         Assert.Equal(1, Count("PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("A1")))
+                     End Sub, "OK")
     End Sub
 
     ' The scope by class (dialog lorlaVia_PhamViDangKyLop): the class picked in the tree is opened to the ticked credit class.
