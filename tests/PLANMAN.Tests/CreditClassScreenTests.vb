@@ -82,27 +82,38 @@ Public Class CreditClassScreenTests
                      End Sub, "OK")
     End Sub
 
-    ' The scope by class (dialog lorlaVia_PhamViDangKyLop): the class picked in the tree is opened to the ticked credit class.
+    ' The scope by class (dialog lorlaVia_PhamViDangKyLop): it lists the period's credit classes open to the whole school (not
+    ' TC-K, of a subject open to one faculty); the class picked in the tree is opened to the ticked one.
     <Fact>
     Public Sub DistributingByClass_OpensTheTickedCreditClassToThePickedClass()
-        Dim cn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'TC-CN') SELECT @@IDENTITY"))
+        Dim cn = Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'TC-CN')")
+        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC-K', N'TC Môn của khoa')")
         Try
             Run(Sub(f)
                     Dim d = TryCast(f, lorlaVia_PhamViDangKyLop)
                     If d Is Nothing Then Return
                     d.trvLop.FocusANode("TC-Lớp")
                     Dim v = CType(d.grvHocPhan.DataSource, DataView)
+                    Assert.Equal({"TC-A", "TC-A1", "TC-B"}, v.Cast(Of DataRowView)().Select(Function(r) CStr(r("Ten_lop_hp"))).OrderBy(Function(x) x))
                     v.Cast(Of DataRowView)().Single(Function(r) CStr(r("Ten_lop_hp")) = "TC-B")("Chon") = True
                     d.cmdAdd.PerformClick()
                     Assert.Equal(1, d.grvHocPhanChon.RowCount)
                 End Sub,
                 Sub(frm, k)
                     Connect.Execute("UPDATE STU_Lop SET ID_khoa = 0, ID_dt = 0, ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & k("lop"))
+                    Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi) VALUES (" & k("ky") & ", " & mon & ", 2)")
+                    Connect.Execute("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & montc & ", N'TC-K', 1, 0)")
+                    Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & montc & ", " & k("he") & ", 2099, 7, 0, 0)")
                     frm.cmdPhanBoLopTinChi_TheoLop.PerformClick()
                     Assert.Equal({k("B")}, Connect.SelectTable("SELECT ID_lop_tc FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & k("lop")).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
                     Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & k("lop"))
                 End Sub)
         Finally
+            Dim ofMon = " IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & mon & ")"
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc" & ofMon)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc" & ofMon)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & mon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
         End Try
     End Sub

@@ -297,8 +297,10 @@ Namespace ESS.Bussines
         ' Classes of the period of the programme's subjects (of term Ky_thu, 0 = any) not yet open to the class ID_lop; ID_lop_tcs "0" = all, else only those.
         Public Function HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach(Ky_dang_ky As Integer, ID_dt As Integer, ID_lop As Integer, Ky_thu As Integer, ID_lop_tcs As String) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@k", Ky_dang_ky), P("@d", ID_dt), P("@l", ID_lop), P("@ky", Ky_thu)}
-            Dim sql As String = "SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, m.ID_mon_tc, m.ID_mon, m.Ky_hieu_lop_tc, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, l.So_sv_max, l.isThuc_hanh " &
-                "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+            ' With each scope of the subject (PLAN_PhamViDangKy_TC, zeros where none), which the screens filter on.
+            Dim sql As String = "SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, m.ID_mon_tc, m.ID_mon, m.Ky_hieu_lop_tc, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, l.So_sv_max, l.isThuc_hanh, " &
+                "m.So_tin_chi AS So_hoc_trinh, l.Cho_trong AS Con_trong, ISNULL(pv.ID_he,0) AS ID_he, ISNULL(pv.Khoa_hoc,0) AS Khoa_hoc, ISNULL(pv.ID_khoa,0) AS ID_khoa, ISNULL(pv.ID_nganh,0) AS ID_nganh, ISNULL(pv.ID_chuyen_nganh,0) AS ID_chuyen_nganh " &
+                "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon LEFT JOIN PLAN_PhamViDangKy_TC pv ON pv.ID_mon_tc = m.ID_mon_tc " &
                 "WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 AND (@d = 0 OR EXISTS (SELECT 1 FROM PLAN_ChuongTrinhDaoTaoChiTiet ct WHERE ct.ID_dt = @d AND ct.ID_mon = m.ID_mon AND (@ky = 0 OR ct.Ky_thu = @ky))) " &
                 "AND NOT EXISTS (SELECT 1 FROM PLAN_PhamViDangKyLop_TC p WHERE p.ID_lop_tc = l.ID_lop_tc AND p.ID_lop = @l)"
             If If(ID_lop_tcs, "").Trim <> "" AndAlso ID_lop_tcs.Trim <> "0" Then sql &= " AND l.ID_lop_tc IN (" & InList("ltc", ID_lop_tcs, ps) & ")"
