@@ -184,22 +184,35 @@ Public Class CreditClassScreenTests
                         End Sub)
     End Sub
 
-    ' (dialog lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi) the class picked in the tree is opened to the ticked credit class.
+    ' (dialog lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi) for the class picked in the tree, which has KG-M1-01, it hides the
+    ' other class KG-M1-02 of that subject (as ticked by default) and offers KG-M2-01; the ticked one is opened to the class.
     <Fact>
     Public Sub DistributingTheCreditClasses_OpensTheTickedOneToThePickedClass()
-        Run305(Sub(f)
-                   Dim d = TryCast(f, lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi)
-                   If d Is Nothing Then Return
-                   d.trvLop.FocusANode("KG-Lớp")
-                   Dim v = CType(d.grvHocPhan.DataSource, DataView)
-                   v.Cast(Of DataRowView)().Single(Function(r) CStr(r("Ten_lop_hp")) = "KG-M1-01")("Chon") = True
-                   d.cmdAdd.PerformClick()
-               End Sub,
-               Sub(frm, k, answer)
-                   Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & k("lop"))
-                   frm.cmdPhanBo_LopTinChi.PerformClick()
-                   Assert.Equal(1, Count("PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & k("ltc") & " AND ID_lop = " & k("lop")))
-               End Sub)
+        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KG-M2', N'Môn kế hoạch 2')")
+        Dim ltc As Integer = 0
+        Try
+            Run305(Sub(f)
+                       Dim d = TryCast(f, lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi)
+                       If d Is Nothing Then Return
+                       d.trvLop.FocusANode("KG-Lớp")
+                       Dim v = CType(d.grvHocPhan.DataSource, DataView)
+                       Assert.Equal({"KG-M2-01"}, v.Cast(Of DataRowView)().Select(Function(r) CStr(r("Ten_lop_hp"))))
+                       v(0)("Chon") = True
+                       d.cmdAdd.PerformClick()
+                   End Sub,
+                   Sub(frm, k, answer)
+                       Connect.Execute("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & k("montc") & ", N'KG-M1-02', 2, 0)")
+                       Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & mon & ", " & k("ky") & ", 2)")
+                       ltc = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & montc & ", N'KG-M2-01', 1, 0)")
+                       frm.cmdPhanBo_LopTinChi.PerformClick()
+                       Assert.Equal(1, Count("PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & ltc & " AND ID_lop = " & k("lop")))
+                   End Sub)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & ltc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & mon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+        End Try
     End Sub
 
     ' (dialog lorlaVia_PhanGiangVienGiangDay, from both buttons) the lecturer dragged from the list onto a class's first or

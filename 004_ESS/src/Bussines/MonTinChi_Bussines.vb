@@ -294,7 +294,7 @@ Namespace ESS.Bussines
             Return Q("SELECT ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh, ct.Ky_thu, CAST(0 AS BIT) AS Chon FROM PLAN_ChuongTrinhDaoTaoChiTiet ct JOIN dmMonHoc dm ON dm.ID_mon = ct.ID_mon WHERE ct.ID_dt = @d ORDER BY ct.Ky_thu, dm.Ten_mon", P("@d", ID_dt))
         End Function
 
-        ' Classes of the period of the programme's subjects (of term Ky_thu, 0 = any) not yet open to the class ID_lop; ID_lop_tcs "0" = all, else only those.
+        ' Classes of the period of the programme's subjects (of term Ky_thu, 0 = any) not yet open to the class ID_lop; ID_lop_tcs: those left out too ("0": none).
         Public Function HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach(Ky_dang_ky As Integer, ID_dt As Integer, ID_lop As Integer, Ky_thu As Integer, ID_lop_tcs As String) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@k", Ky_dang_ky), P("@d", ID_dt), P("@l", ID_lop), P("@ky", Ky_thu)}
             ' With each scope of the subject (PLAN_PhamViDangKy_TC, zeros where none), which the screens filter on.
@@ -303,17 +303,16 @@ Namespace ESS.Bussines
                 "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon LEFT JOIN PLAN_PhamViDangKy_TC pv ON pv.ID_mon_tc = m.ID_mon_tc " &
                 "WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 AND (@d = 0 OR EXISTS (SELECT 1 FROM PLAN_ChuongTrinhDaoTaoChiTiet ct WHERE ct.ID_dt = @d AND ct.ID_mon = m.ID_mon AND (@ky = 0 OR ct.Ky_thu = @ky))) " &
                 "AND NOT EXISTS (SELECT 1 FROM PLAN_PhamViDangKyLop_TC p WHERE p.ID_lop_tc = l.ID_lop_tc AND p.ID_lop = @l)"
-            If If(ID_lop_tcs, "").Trim <> "" AndAlso ID_lop_tcs.Trim <> "0" Then sql &= " AND l.ID_lop_tc IN (" & InList("ltc", ID_lop_tcs, ps) & ")"
+            If If(ID_lop_tcs, "").Trim <> "" AndAlso ID_lop_tcs.Trim <> "0" Then sql &= " AND l.ID_lop_tc NOT IN (" & InList("ltc", ID_lop_tcs, ps) & ")"
             Return Q(sql & " ORDER BY dm.Ten_mon, l.STT_lop", ps.ToArray)
         End Function
 
-        ' The same, limited to the subjects ID_mon_tcs.
+        ' The same, without the classes of the subjects ID_mon_tcs (those the class already has a class of).
         Public Function HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach_LoaiMonTinChi(Ky_dang_ky As Integer, ID_dt As Integer, ID_lop As Integer, Ky_thu As Integer, ID_mon_tcs As String) As DataTable
             Dim dt As DataTable = HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach(Ky_dang_ky, ID_dt, ID_lop, Ky_thu, "0")
-            Dim keep As New HashSet(Of String)(If(ID_mon_tcs, "").Split(","c).Select(Function(x) x.Trim).Where(Function(x) x <> ""))
-            If keep.Count = 0 OrElse keep.Contains("0") Then Return dt
+            Dim drop As New HashSet(Of String)(If(ID_mon_tcs, "").Split(","c).Select(Function(x) x.Trim).Where(Function(x) x <> ""))
             For Each r As DataRow In dt.Select()
-                If Not keep.Contains(r("ID_mon_tc").ToString) Then r.Delete()
+                If drop.Contains(r("ID_mon_tc").ToString) Then r.Delete()
             Next
             dt.AcceptChanges()
             Return dt
