@@ -216,7 +216,7 @@ Public Class CreditClassScreenTests
     End Sub
 
     ' (dialog lorlaVia_PhanGiangVienGiangDay, from both buttons) the lecturer dragged from the list onto a class's first or
-    ' second lecturer column is saved as that lecturer of the class.
+    ' second lecturer column (grid columns 29, 30) shows there and is saved as that lecturer of the class.
     <Fact>
     Public Sub AssigningLecturers_SavesTheDroppedLecturerOfTheClass()
         Dim col As Integer = 29
@@ -234,6 +234,7 @@ Public Class CreditClassScreenTests
                    Dim cell = fl.GetCellRect(lr, col, True)
                    Dim pt = fl.PointToScreen(New Drawing.Point(cell.X + 2, cell.Y + 2))
                    GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(fl, {New DragEventArgs(New DataObject("x"), 0, pt.X, pt.Y, DragDropEffects.Copy, DragDropEffects.Copy)})
+                   Assert.Equal("KG Giảng viên", fl(lr, col))
                End Sub,
                Sub(frm, k, answer)
                    frm.cmdGanGiangVien.PerformClick()
