@@ -4,9 +4,9 @@ Imports Xunit
 Imports ESSConnect
 Imports PLANMAN
 
-' The untested buttons of three credit-class screens: the credit-class plan of a period (menu 302, on the period that
-' TimetableClashTests makes: subject TC-M, lecture classes A and B, practice group A1 of A), the timetable plan of credit
-' classes (menu 305) and the exam plan's credit classes by round (menu 405).
+' The untested buttons of two credit-class screens: the credit-class plan of a period (menu 302, on the period that
+' TimetableClashTests makes: subject TC-M, lecture classes A and B, practice group A1 of A) and the timetable plan of credit
+' classes (menu 305).
 <Collection("Program")>
 Public Class CreditClassScreenTests
     Private Shared Function Clash(name As String, ParamArray args As Object()) As Object
