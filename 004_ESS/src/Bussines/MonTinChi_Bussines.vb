@@ -294,24 +294,25 @@ Namespace ESS.Bussines
             Return Q("SELECT ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh, ct.Ky_thu, CAST(0 AS BIT) AS Chon FROM PLAN_ChuongTrinhDaoTaoChiTiet ct JOIN dmMonHoc dm ON dm.ID_mon = ct.ID_mon WHERE ct.ID_dt = @d ORDER BY ct.Ky_thu, dm.Ten_mon", P("@d", ID_dt))
         End Function
 
-        ' Classes of the period of the programme's subjects (of term Ky_thu, 0 = any) not yet open to the class ID_lop; ID_lop_tcs "0" = all, else only those.
+        ' Classes of the period of the programme's subjects (of term Ky_thu, 0 = any) not yet open to the class ID_lop; ID_lop_tcs: those left out too ("0": none).
         Public Function HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach(Ky_dang_ky As Integer, ID_dt As Integer, ID_lop As Integer, Ky_thu As Integer, ID_lop_tcs As String) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@k", Ky_dang_ky), P("@d", ID_dt), P("@l", ID_lop), P("@ky", Ky_thu)}
-            Dim sql As String = "SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, m.ID_mon_tc, m.ID_mon, m.Ky_hieu_lop_tc, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, l.So_sv_max, l.isThuc_hanh " &
-                "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+            ' With each scope of the subject (PLAN_PhamViDangKy_TC, zeros where none), which the screens filter on.
+            Dim sql As String = "SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.Ten_lop_hp, l.STT_lop, m.ID_mon_tc, m.ID_mon, m.Ky_hieu_lop_tc, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, l.So_sv_max, l.isThuc_hanh, " &
+                "m.So_tin_chi AS So_hoc_trinh, l.Cho_trong AS Con_trong, ISNULL(pv.ID_he,0) AS ID_he, ISNULL(pv.Khoa_hoc,0) AS Khoa_hoc, ISNULL(pv.ID_khoa,0) AS ID_khoa, ISNULL(pv.ID_nganh,0) AS ID_nganh, ISNULL(pv.ID_chuyen_nganh,0) AS ID_chuyen_nganh " &
+                "FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon LEFT JOIN PLAN_PhamViDangKy_TC pv ON pv.ID_mon_tc = m.ID_mon_tc " &
                 "WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 AND (@d = 0 OR EXISTS (SELECT 1 FROM PLAN_ChuongTrinhDaoTaoChiTiet ct WHERE ct.ID_dt = @d AND ct.ID_mon = m.ID_mon AND (@ky = 0 OR ct.Ky_thu = @ky))) " &
                 "AND NOT EXISTS (SELECT 1 FROM PLAN_PhamViDangKyLop_TC p WHERE p.ID_lop_tc = l.ID_lop_tc AND p.ID_lop = @l)"
-            If If(ID_lop_tcs, "").Trim <> "" AndAlso ID_lop_tcs.Trim <> "0" Then sql &= " AND l.ID_lop_tc IN (" & InList("ltc", ID_lop_tcs, ps) & ")"
+            If If(ID_lop_tcs, "").Trim <> "" AndAlso ID_lop_tcs.Trim <> "0" Then sql &= " AND l.ID_lop_tc NOT IN (" & InList("ltc", ID_lop_tcs, ps) & ")"
             Return Q(sql & " ORDER BY dm.Ten_mon, l.STT_lop", ps.ToArray)
         End Function
 
-        ' The same, limited to the subjects ID_mon_tcs.
+        ' The same, without the classes of the subjects ID_mon_tcs (those the class already has a class of).
         Public Function HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach_LoaiMonTinChi(Ky_dang_ky As Integer, ID_dt As Integer, ID_lop As Integer, Ky_thu As Integer, ID_mon_tcs As String) As DataTable
             Dim dt As DataTable = HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach(Ky_dang_ky, ID_dt, ID_lop, Ky_thu, "0")
-            Dim keep As New HashSet(Of String)(If(ID_mon_tcs, "").Split(","c).Select(Function(x) x.Trim).Where(Function(x) x <> ""))
-            If keep.Count = 0 OrElse keep.Contains("0") Then Return dt
+            Dim drop As New HashSet(Of String)(If(ID_mon_tcs, "").Split(","c).Select(Function(x) x.Trim).Where(Function(x) x <> ""))
             For Each r As DataRow In dt.Select()
-                If Not keep.Contains(r("ID_mon_tc").ToString) Then r.Delete()
+                If drop.Contains(r("ID_mon_tc").ToString) Then r.Delete()
             Next
             dt.AcceptChanges()
             Return dt
@@ -330,21 +331,22 @@ Namespace ESS.Bussines
                      "LEFT JOIN dmHe h ON h.ID_he = p.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = p.ID_khoa LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = p.ID_chuyen_nganh WHERE p.ID_mon_tc = @m", P("@m", ID_mon_tc))
         End Function
 
-        ' Subjects of the period open (DaPhanBo) / not open to a programme group (level, intake, major) for its term Ky_thu.
-        Public Function HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach(Ky_dang_ky As Integer, ID_he As Integer, Khoa_hoc As Integer, Ky_thu As Integer, ID_chuyen_nganh As Integer) As DataTable
-            Return PhamViChuyenNganh(Ky_dang_ky, ID_he, Khoa_hoc, Ky_thu, ID_chuyen_nganh, "NOT EXISTS")
+        ' Credit classes of the period whose programme list ID_dts holds (DaPhanBo) / does not hold the programme ID_dt, of the
+        ' subjects of its term Ky_thu (0: any); ID_dts "0" (no programme) where none, as the screen puts it in an IN list.
+        Public Function HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach(Ky_dang_ky As Integer, ID_he As Integer, Khoa_hoc As Integer, Ky_thu As Integer, ID_dt As Integer) As DataTable
+            Return PhamViChuyenNganh(Ky_dang_ky, Ky_thu, ID_dt, "NOT EXISTS")
         End Function
 
-        Public Function HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach_DaPhanBo(Ky_dang_ky As Integer, ID_he As Integer, Khoa_hoc As Integer, Ky_thu As Integer, ID_chuyen_nganh As Integer) As DataTable
-            Return PhamViChuyenNganh(Ky_dang_ky, ID_he, Khoa_hoc, Ky_thu, ID_chuyen_nganh, "EXISTS")
+        Public Function HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach_DaPhanBo(Ky_dang_ky As Integer, ID_he As Integer, Khoa_hoc As Integer, Ky_thu As Integer, ID_dt As Integer) As DataTable
+            Return PhamViChuyenNganh(Ky_dang_ky, Ky_thu, ID_dt, "EXISTS")
         End Function
 
-        Private Function PhamViChuyenNganh(Ky_dang_ky As Integer, ID_he As Integer, Khoa_hoc As Integer, Ky_thu As Integer, ID_chuyen_nganh As Integer, ex As String) As DataTable
-            Return Q("SELECT CAST(0 AS BIT) AS Chon, m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Ky_hieu_lop_tc FROM PLAN_MonTinChi_TC m JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
-                "WHERE m.Ky_dang_ky = @k AND (@ky = 0 OR EXISTS (SELECT 1 FROM PLAN_ChuongTrinhDaoTao d JOIN PLAN_ChuongTrinhDaoTaoChiTiet ct ON ct.ID_dt = d.ID_dt WHERE ct.ID_mon = m.ID_mon AND ct.Ky_thu = @ky " &
-                "AND d.ID_he = @he AND d.Khoa_hoc = @kh AND (@cn = 0 OR d.ID_chuyen_nganh = @cn))) AND " & ex & " (SELECT 1 FROM PLAN_PhamViDangKy_TC p WHERE p.ID_mon_tc = m.ID_mon_tc AND p.ID_he = @he " &
-                "AND p.Khoa_hoc = @kh AND (@cn = 0 OR p.ID_chuyen_nganh = @cn)) ORDER BY dm.Ten_mon",
-                P("@k", Ky_dang_ky), P("@he", ID_he), P("@kh", Khoa_hoc), P("@ky", Ky_thu), P("@cn", ID_chuyen_nganh))
+        Private Function PhamViChuyenNganh(Ky_dang_ky As Integer, Ky_thu As Integer, ID_dt As Integer, ex As String) As DataTable
+            Return Q("SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, ISNULL(NULLIF(l.ID_dts, ''), '0') AS ID_dts, CAST('' AS NVARCHAR(500)) AS Chuyen_nganh_dk, l.Cho_trong AS Con_trong, " &
+                "m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Ky_hieu_lop_tc FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+                "WHERE m.Ky_dang_ky = @k AND ISNULL(l.Huy_lop,0) = 0 AND (@ky = 0 OR EXISTS (SELECT 1 FROM PLAN_ChuongTrinhDaoTaoChiTiet ct WHERE ct.ID_dt = @dt AND ct.ID_mon = m.ID_mon AND ct.Ky_thu = @ky)) " &
+                "AND " & ex & " (SELECT 1 WHERE CONCAT(',', l.ID_dts, ',') LIKE CONCAT('%,', @dt, ',%')) ORDER BY dm.Ten_mon, l.STT_lop",
+                P("@k", Ky_dang_ky), P("@ky", Ky_thu), P("@dt", ID_dt))
         End Function
 
         Public Sub ThemMoi_ESSPhamViDangKy(o As ESSPhamViDangKy)
