@@ -374,12 +374,12 @@ Namespace ESS.Bussines
 
         ' Adds one session (its plan row is found by week, class and subject) and gives back its ID.
         Public Function InsertDB_TKB(s As Su_kien) As Integer
-            Return N(mdlDb.S("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, ID_cb, ID_phong, Top_thu, Da_xep_lich) " &
-                "SELECT TOP 1 km.ID_kh_mon, km.ID_lop, km.ID_mon, @t, @Thu, @Tiet, @So_tiet, @Ca_hoc, @ID_cb, @ID_phong, @Top_thu, @Da FROM PLAN_KeHoachMon km " &
+            Return N(mdlDb.S("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, ID_cb, ID_phong, Top_thu, Da_xep_lich, Loai_tiet) " &
+                "SELECT TOP 1 km.ID_kh_mon, km.ID_lop, km.ID_mon, @t, @Thu, @Tiet, @So_tiet, @Ca_hoc, @ID_cb, @ID_phong, @Top_thu, @Da, @Loai FROM PLAN_KeHoachMon km " &
                 "WHERE km.ID_lop = @lop AND km.ID_mon = @mon AND (@hk = 0 OR km.Hoc_ky = @hk) AND (@nh = '' OR km.Nam_hoc = @nh); SELECT SCOPE_IDENTITY()",
                 P("@t", If(s.ID_kh_tuan > 0, s.ID_kh_tuan, Tuan_no)), P("@Thu", s.Thu), P("@Tiet", s.Tiet), P("@So_tiet", s.So_tiet), P("@Ca_hoc", s.Ca_hoc),
                 P("@ID_cb", If(s.ID_cb = "", DBNull.Value, CType(s.ID_cb, Object))), P("@ID_phong", If(s.ID_phong > 0, CType(s.ID_phong, Object), DBNull.Value)),
-                P("@Top_thu", s.Top_thu), P("@Da", s.Thu >= 0 AndAlso s.Tiet >= 0), P("@lop", s.ID_lop), P("@mon", s.ID_mon), P("@hk", mHoc_ky), P("@nh", mNam_hoc)))
+                P("@Top_thu", s.Top_thu), P("@Da", s.Thu >= 0 AndAlso s.Tiet >= 0), P("@Loai", s.Loai_tiet), P("@lop", s.ID_lop), P("@mon", s.ID_mon), P("@hk", mHoc_ky), P("@nh", mNam_hoc)))
         End Function
 
         ' Removes every session of a week.

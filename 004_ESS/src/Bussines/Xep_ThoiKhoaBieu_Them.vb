@@ -40,8 +40,26 @@ Namespace ESS.Bussines
             Return Q(PlanWeek & "AND km.ID_mon = @m AND km.ID_lop = @l", P("@t", ID_kh_tuan), P("@m", ID_mon), P("@l", ID_lop))
         End Function
 
+        ' The week's practice periods of a class's subject, one row per practice group (Top_thu 1 .. So_top) with the group's room and
+        ' lecturer (PLAN_PhanPhongThucHanh), else the plan's.
         Public Function DanhSach_SotietThucHanh_KeHoach_CuaTuanChon(ID_kh_tuan As Integer, ID_mon As Integer, ID_lop As Integer) As DataTable
-            Return Q(PlanWeek & "AND km.ID_mon = @m AND km.ID_lop = @l AND ISNULL(c.So_tiet_thuc_hanh,0) > 0", P("@t", ID_kh_tuan), P("@m", ID_mon), P("@l", ID_lop))
+            Dim plans As DataTable = Q(PlanWeek & "AND km.ID_mon = @m AND km.ID_lop = @l AND ISNULL(c.So_tiet_thuc_hanh,0) > 0", P("@t", ID_kh_tuan), P("@m", ID_mon), P("@l", ID_lop))
+            Dim pp As DataTable = Q("SELECT ID_kh_mon, Top_thu, ID_phong, ID_cb FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = @m AND ID_lop = @l)", P("@m", ID_mon), P("@l", ID_lop))
+            Dim dt As DataTable = plans.Clone
+            dt.Columns.Add("Top_thu", GetType(Integer))
+            For Each c As DataColumn In dt.Columns : c.ReadOnly = False : Next
+            For Each r As DataRow In plans.Rows
+                Dim tops As Integer = Math.Max(N(r("So_top")), 1)
+                For t As Integer = 1 To tops
+                    Dim nr As DataRow = dt.Rows.Add(r.ItemArray)
+                    nr("Top_thu") = t : nr("So_top") = tops
+                    For Each g In pp.Select("ID_kh_mon = " & N(r("ID_kh_mon")) & " AND Top_thu = " & t)
+                        If N(g("ID_phong")) > 0 Then nr("ID_phong") = g("ID_phong")
+                        If Str(g("ID_cb")) <> "" Then nr("ID_cb") = g("ID_cb")
+                    Next
+                Next
+            Next
+            Return dt
         End Function
 
         ' The sessions of a class's subject in a week (lecture ones / practice ones).

@@ -1,0 +1,70 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The jobs of the week timetable screen (menu 201, frmThoiKhoaBieuMain) that make or change sessions, and the session
+' editing of the screen of classes and sessions of supplementary subjects (227).
+<Collection("Program")>
+Public Class TimetableJobTests
+    Private Shared Function Ins(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    Private Shared Function Rows(sql As String) As String
+        Return String.Join(" ", Connect.SelectTable(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(".", r.ItemArray)))
+    End Function
+
+    ' Plan 2091-2092 (term 1: weeks 1-2) plans the subject TKB-J1 for the class TKB-L1; the screen is opened on week 2 for
+    ' act, which gets MakePlan's ids followed by the subject and its plan row.
+    Private Shared Sub OnWeek(act As Action(Of frmThoiKhoaBieuMain, Integer()))
+        Dim ids = TimetableGridTests.MakePlan()
+        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-J1', N'Môn việc TKB')")
+        Dim km = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmThoiKhoaBieuMain()
+                frm.Show()
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim o = TryCast(f, frmTKB_open)
+                                                                  If o Is Nothing Then Return False
+                                                                  o.lstNamhoc.SelectedValue = "2091-2092" : o.radKy1.Checked = True : o.cmdOpen.PerformClick()
+                                                                  Return True
+                                                              End Function)
+                    frm.cmdOpen.PerformClick()
+                    frm.cmbTuan.SelectedValue = ids(2)
+                End Using
+                act(frm, ids.Concat({mon, km}).ToArray())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan IN (" & ids(1) & ", " & ids(2) & ")")
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & km)
+            Connect.Execute("DELETE FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon = " & km)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & km)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TaoSuKien_MakesTheWeeksPracticeSessionsOfEachGroupInItsRoom()
+        OnWeek(Sub(frm, ids)
+                   ' the week plans 7 practice periods of the subject, done in 2 groups; group 2 has its room
+                   Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-TH2')")
+                   Connect.Execute("UPDATE PLAN_KeHoachMon SET So_top = 2 WHERE ID_kh_mon = " & ids(7))
+                   Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_thuc_hanh) VALUES (" & ids(7) & ", " & ids(2) & ", 7, 7)")
+                   Connect.Execute("INSERT INTO PLAN_PhanPhongThucHanh (ID_kh_mon, Top_thu, ID_phong) VALUES (" & ids(7) & ", 2, " & ph & ")")
+                   Try
+                       Using answer As New Dialogs()
+                           frm.cmdTaoSuKien.PerformClick()
+                           Assert.Contains(answer.Seen, Function(x) x.Contains("Tạo sự kiện thành công"))
+                       End Using
+                       ' 2 + 2 + 3 periods a group, unplaced
+                       Assert.Equal("1.2.1. 1.2.1. 1.3.1. 2.2.1." & ph & " 2.2.1." & ph & " 2.3.1." & ph,
+                                    Rows("SELECT Top_thu, So_tiet, Loai_tiet, ID_phong FROM PLAN_Sukiens WHERE Thu = -1 AND ID_kh_tuan = " & ids(2) & " ORDER BY Top_thu, ID"))
+                   Finally
+                       Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2))
+                       Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ph)
+                   End Try
+               End Sub)
+    End Sub
+End Class
