@@ -67,4 +67,39 @@ Public Class TimetableJobTests
                    End Try
                End Sub)
     End Sub
+    <Fact>
+    Public Sub CopyLopGhep_MakesTheLaterWeeksSessionsOfItsPlannedPeriods_TheMergedClassesInTheShownWeeksPlaces()
+        OnWeek(Sub(frm, ids)
+                   ' week 2 plans 10 lecture periods of the subject and of a subject the class learns merged with another; week 1
+                   ' holds a session of each, the merged one placed on Tuesday, periods 1-5
+                   Dim mon2 = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-J2', N'Môn ghép TKB')")
+                   Dim km2 = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, ID_lop_ghep) VALUES (" & ids(4) & ", " & mon2 & ", 1, N'2091-2092', 1)")
+                   Try
+                       For Each k In {Tuple.Create(ids(6), ids(7), "-1, -1, 0"), Tuple.Create(mon2, km2, "1, 0, 1")}
+                           Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet) VALUES (" & k.Item2 & ", " & ids(2) & ", 10, 10)")
+                           Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, Da_xep_lich, So_tiet, ID_cb, ID_phong, Ca_hoc, Top_thu, Loai_tiet) VALUES (" &
+                                           k.Item2 & ", " & ids(4) & ", " & k.Item1 & ", " & ids(1) & ", " & k.Item3 & ", 5, N'GV-J', 7, 0, 1, 0)")
+                       Next
+                       frm.cmbTuan.SelectedValue = ids(1)
+                       Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                         Dim o = TryCast(f, frmTKB_SaoLop_Ghep)
+                                                                         If o Is Nothing Then Return False
+                                                                         o.cmbTu_tuan.SelectedIndex = 1 : o.cmbDen_tuan.SelectedIndex = 1
+                                                                         o.Controls.OfType(Of Button)().First(Function(b) b.Text = "Sao chép").PerformClick()
+                                                                         Return True
+                                                                     End Function)
+                           frm.cmdCopy_LopGhep.PerformClick()
+                           Assert.Contains(answer.Seen, Function(x) x.Contains("Đã ghi thành công"))
+                       End Using
+                       ' subject, day, period, periods, lecturer, room
+                       Assert.Equal("TKB-J1.-1.-1.5.GV-J.7 TKB-J1.-1.-1.5.GV-J.7 TKB-J2.1.0.5.GV-J.7 TKB-J2.-1.-1.5.GV-J.7",
+                                    Rows("SELECT m.Ky_hieu, Thu, Tiet, So_tiet, ID_cb, ID_phong FROM PLAN_Sukiens s JOIN dmMonHoc m ON m.ID_mon = s.ID_mon WHERE ID_kh_tuan = " & ids(2) & " ORDER BY m.Ky_hieu, s.ID"))
+                   Finally
+                       Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_mon = " & km2)
+                       Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & km2)
+                       Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & km2)
+                       Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon2)
+                   End Try
+               End Sub)
+    End Sub
 End Class
