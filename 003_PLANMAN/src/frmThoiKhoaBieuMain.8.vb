@@ -102,7 +102,7 @@ Partial Public Class frmThoiKhoaBieuMain
                             mssql = "SELECT DISTINCT c.ID_kh_tuan,c.Tu_ngay,c.Den_ngay,ID_lop FROM PLAN_KeHoachKy a INNER JOIN PLAN_KeHoachNam b ON a.Nam_hoc=b.Nam_hoc INNER JOIN PLAN_KeHoachTuan c ON b.ID_kh=c.ID_kh AND (a.Tu_tuan<=c.Tuan_thu AND a.Den_tuan>=c.Tuan_thu) INNER JOIN PLAN_Sukiens d ON c.ID_kh_tuan=d.ID_kh_tuan WHERE Hoc_ky=" + HocKySql() + " AND b.Nam_hoc='" + NamHocSql() + "' AND ID_mon=" + dt_monhoc.Rows(k)("ID_mon").ToString + " AND ID_lop=" + dt_lop.Rows(y)("ID_lop").ToString + " ORDER BY c.ID_kh_tuan"
                             Dim dt_kh_tuan As DataTable = objDM.LoadDanhMuc(mssql)
                             '-----NGAY
-                            mssql = "SELECT Min(Tu_ngay) AS Tu_ngay,Max(den_ngay) AS Den_ngay FROM PLAN_KehoachMon a INNER JOIN PLAN_KehoachMonChiTiet b ON a.ID_kh_mon=b.ID_kh_mon INNER JOIN PLAN_KeHoachTuan c ON b.ID_kh_tuan=c.ID_kh_tuan WHERE Hoc_ky=" + HocKySql() + " AND Nam_hoc='" + NamHocSql() + "' AND ID_mon=" + dt_monhoc.Rows(k)("ID_mon").ToString + " AND ID_lop=" + dt_lop.Rows(y)("ID_lop").ToString
+                            mssql = "SELECT Min(c.Tu_ngay) AS Tu_ngay,Max(c.den_ngay) AS Den_ngay FROM PLAN_KehoachMon a INNER JOIN PLAN_KehoachMonChiTiet b ON a.ID_kh_mon=b.ID_kh_mon INNER JOIN PLAN_KeHoachTuan c ON b.ID_kh_tuan=c.ID_kh_tuan WHERE Hoc_ky=" + HocKySql() + " AND Nam_hoc='" + NamHocSql() + "' AND ID_mon=" + dt_monhoc.Rows(k)("ID_mon").ToString + " AND ID_lop=" + dt_lop.Rows(y)("ID_lop").ToString
                             Dim dt_ngay As DataTable = objDM.LoadDanhMuc(mssql)
                             'End thêm ngày bắt đầu và kết thúc
                             If dt_kh_tuan.Rows.Count > 0 Then

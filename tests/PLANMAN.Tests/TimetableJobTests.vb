@@ -11,7 +11,7 @@ Public Class TimetableJobTests
     End Function
 
     Private Shared Function Rows(sql As String) As String
-        Return String.Join(" ", Connect.SelectTable(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(".", r.ItemArray)))
+        Return String.Join(" ", Connect.SelectTable(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(".", r.ItemArray.Select(Function(x) If(TypeOf x Is Date, CDate(x).ToString("yyyy-MM-dd"), Convert.ToString(x))))))
     End Function
 
     ' Plan 2091-2092 (term 1: weeks 1-2) plans the subject TKB-J1 for the class TKB-L1; the screen is opened on week 2 for
@@ -99,6 +99,37 @@ Public Class TimetableJobTests
                        Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & km2)
                        Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & km2)
                        Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon2)
+                   End Try
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub CreateTKBTinChi_MakesTheTermsCreditClassOfEachClassSubjectWithItsSessions()
+        OnWeek(Sub(frm, ids)
+                   ' the class (of a major, one student) has the subject (3 credits in its program) planned in weeks 1-2 and placed
+                   ' on Tuesday, periods 1-3 of week 2, in room 7
+                   Const sv As String = "00000000-0000-0000-0000-00000000f201"
+                   Dim cn = Ins("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành việc TKB')")
+                   Dim ct = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (-9092, " & ids(6) & ", 1, 3)")
+                   Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
+                   Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & ids(4) & ", 0)")
+                   Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & ids(7) & ", " & ids(1) & ", 3), (" & ids(7) & ", " & ids(2) & ", 3)")
+                   Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_phong, Ca_hoc, Top_thu, Da_xep_lich) VALUES (" & ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & ids(2) & ", 1, 0, 3, 7, 0, 1, 1)")
+                   Dim tc = "(SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & ids(6) & ")"
+                   Try
+                       frm.cmdCreate_TKB_TInChi.PerformClick()
+                       Assert.Equal("1.2091-09-03.2091-09-10", Rows("SELECT Dot, Tu_ngay, Den_ngay FROM PLAN_HocKyDangKy_TC WHERE Hoc_ky = 1 AND Nam_hoc = N'2091-2092'"))
+                       Assert.Equal("TKB-J1.0.0.0", Rows("SELECT Ky_hieu_lop_tc, m.So_tien, p.ID_he, p.Khoa_hoc FROM PLAN_MonTinChi_TC m JOIN PLAN_PhamViDangKy_TC p ON p.ID_mon_tc = m.ID_mon_tc WHERE m.ID_mon = " & ids(6)))
+                       Assert.Equal("1.1.6." & ids(4), Rows("SELECT STT_lop, So_sv_min, So_sv_max, Nhom_dang_ky FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc))
+                       Assert.Equal("1.0.3.7.2091-09-03.2091-09-16", Rows("SELECT Thu, Tiet, So_tiet, ID_phong, Tu_ngay, Den_ngay FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc & ")"))
+                   Finally
+                       Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc & ")")
+                       Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc)
+                       Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc IN " & tc)
+                       Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & ids(6))
+                       Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Nam_hoc = N'2091-2092'")
+                       Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'" & sv & "'")
+                       Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt_mon = " & ct)
+                       Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
                    End Try
                End Sub)
     End Sub
