@@ -133,4 +133,74 @@ Public Class TimetableJobTests
                    End Try
                End Sub)
     End Sub
+    ' Week 2 gets an unplaced 2-period session of the subject, which the screen shows once the week is chosen again; the class's
+    ' row of the class grid is selected.
+    Private Shared Sub SelectClassWithSession(frm As frmThoiKhoaBieuMain, ids As Integer())
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich) VALUES (" & ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & ids(2) & ", -1, -1, 2, 0, 1, 0)")
+        frm.cmbTuan.SelectedValue = ids(1)
+        frm.cmbTuan.SelectedValue = ids(2)
+        Dim fg = frm.fgLop
+        fg.Select(Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, 0)) = "TKB-L1"), 1)
+    End Sub
+
+    ' The day column (named by its Thu) of a week grid.
+    Private Shared Function DayCol(fg As C1.Win.C1FlexGrid.C1FlexGrid, thu As Integer) As Integer
+        Return Enumerable.Range(0, fg.Cols.Count).Single(Function(c) fg.Cols(c).Name = CStr(thu))
+    End Function
+
+    <Fact>
+    Public Sub SchedulingManual_PlacesTheClassesSessionWhereItIsDropped_WhichTheSaveKeeps()
+        OnWeek(Sub(frm, ids)
+                   SelectClassWithSession(frm, ids)
+                   Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                     Dim d = TryCast(f, frmLich_lop_ABC)
+                                                                     If d Is Nothing Then Return False
+                                                                     Application.DoEvents()
+                                                                     ' the unplaced session is dragged from its list onto Tuesday, period 1
+                                                                     Try
+                                                                     d.GetType().GetField("_stt", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(d, CInt(d.fgSK(1, "STT")))
+                                                                     Dim r = d.fg.GetCellRect(1, DayCol(d.fg, 1), True), pt = d.fg.PointToScreen(New Point(r.X + 2, r.Y + 2))
+                                                                     GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.fg,
+                                                                         {New DragEventArgs(New DataObject("kk"), 0, pt.X, pt.Y, DragDropEffects.Copy, DragDropEffects.Copy)})
+                                                                     Finally
+                                                                         d.Close()
+                                                                     End Try
+                                                                     Return True
+                                                                 End Function)
+                       frm.cmdSchedulingManual.PerformClick()
+                       Assert.Equal(CObj("TKB-J1" & vbCrLf), frm.fgLop(frm.fgLop.RowSel, "1.0"))
+                       frm.cmdSave.PerformClick()
+                       Assert.Equal({"Thông báo: Đã ghi thành công !!!"}, answer.Seen.Skip(1))
+                   End Using
+                   Assert.Equal("1.0.True", Rows("SELECT Thu, Tiet, Da_xep_lich FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2)))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NgayNghi_PutsTheNoteInTheClassesSelectedPeriods_WhichTheSaveKeeps()
+        OnWeek(Sub(frm, ids)
+                   SelectClassWithSession(frm, ids)
+                   Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                     If TypeOf f Is frmNote Then CType(f, frmNote).Note = "Nghỉ lễ" : CType(f, frmNote).btnDongY.PerformClick() : Return True
+                                                                     Dim d = TryCast(f, frmTKB_lop)
+                                                                     If d Is Nothing Then Return False
+                                                                     ' Wednesday, periods 2-3
+                                                                     Try
+                                                                     d.fg.Select(2, DayCol(d.fg, 2), 3, DayCol(d.fg, 2))
+                                                                     d.cmdAdd.PerformClick()
+                                                                     Finally
+                                                                         d.Close()
+                                                                     End Try
+                                                                     Return True
+                                                                 End Function)
+                       frm.mnuNgayNghi.PerformClick()
+                       frm.cmdSave.PerformClick()
+                   End Using
+                   Try
+                       Assert.Equal("2091-09-12.1.1.Nghỉ lễ 2091-09-12.2.2.Nghỉ lễ", Rows("SELECT Ngay, Tu_tiet, Den_tiet, Noi_dung FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_lop = " & ids(4) & " ORDER BY Tu_tiet"))
+                   Finally
+                       Connect.Execute("DELETE FROM PLAN_SuKienKhacLopTinChi_TC WHERE ID_lop = " & ids(4))
+                   End Try
+               End Sub)
+    End Sub
 End Class

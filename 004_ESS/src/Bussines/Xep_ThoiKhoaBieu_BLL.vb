@@ -164,12 +164,13 @@ Namespace ESS.Bussines
             Return SessionTable(Function(s) s.ID_phong = id AndAlso s.Thu < 0)
         End Function
 
-        ' ---- week grids: columns Ca, Tiet, then one per teaching day; a cell holds the session placed there ----
-        Private Function Grid(pick As Func(Of Su_kien, Boolean), who As Func(Of Integer, String)) As DataTable
+        ' ---- week grids: one column per teaching day (named by its Thu, as the screens read it; the screens' grids give the period in
+        ' their fixed columns, the prints' Ca and Tiet columns before the days); a cell holds the session placed there ----
+        Private Function Grid(pick As Func(Of Su_kien, Boolean), who As Func(Of Integer, String), Optional periods As Boolean = False) As DataTable
             Dim dt As New DataTable
             dt.Columns.Add("Ca", GetType(String)) : dt.Columns.Add("Tiet", GetType(String))
             For t As Integer = EnumNConst.Thu_bat_dau To EnumNConst.Thu_ket_thuc
-                dt.Columns.Add("Thu" & (t + 2), GetType(String))
+                dt.Columns.Add(CStr(t), GetType(String)).Caption = "Thu" & (t + 2)
             Next
             Dim perShift As Integer = Math.Max(EnumNConst.So_tiet_ca_NC, 1)
             For p As Integer = 0 To EnumNConst.So_tiet_ngay - 1
@@ -183,34 +184,35 @@ Namespace ESS.Bussines
                     dt.Rows(p)(col) = (If(Str(dt.Rows(p)(col)) = "", "", Str(dt.Rows(p)(col)) & vbCrLf) & s.Ten_mon & vbCr & who(i)).ToString
                 Next
             Next
+            If Not periods Then dt.Columns.Remove("Ca") : dt.Columns.Remove("Tiet")
             Return dt
         End Function
 
-        Public Function Lich_lop(idx_lop As Integer) As DataTable
+        Public Function Lich_lop(idx_lop As Integer, Optional periods As Boolean = False) As DataTable
             Dim id As Integer = LopAt(idx_lop)
-            Return Grid(Function(s) s.ID_lop = id, Function(i) ds_sukiens.Ten_giaovien(i) & vbCr & ds_sukiens.Ten_phong(i))
+            Return Grid(Function(s) s.ID_lop = id, Function(i) ds_sukiens.Ten_giaovien(i) & vbCr & ds_sukiens.Ten_phong(i), periods)
         End Function
 
-        Public Function Lich_giaovien(idx_gv As Integer) As DataTable
+        Public Function Lich_giaovien(idx_gv As Integer, Optional periods As Boolean = False) As DataTable
             Dim id As String = GvAt(idx_gv)
-            Return Grid(Function(s) s.ID_cb = id, Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ten_phong(i))
+            Return Grid(Function(s) s.ID_cb = id, Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ten_phong(i), periods)
         End Function
 
-        Public Function Lich_phong(idx_phong As Integer) As DataTable
+        Public Function Lich_phong(idx_phong As Integer, Optional periods As Boolean = False) As DataTable
             Dim id As Integer = PhongAt(idx_phong)
-            Return Grid(Function(s) s.ID_phong = id, Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ten_giaovien(i))
+            Return Grid(Function(s) s.ID_phong = id, Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ten_giaovien(i), periods)
         End Function
 
         Public Function Lich_lop_print(idx_lop As Integer) As DataTable
-            Return Lich_lop(idx_lop)
+            Return Lich_lop(idx_lop, True)
         End Function
 
         Public Function Lich_giaovien_print(idx_gv As Integer) As DataTable
-            Return Lich_giaovien(idx_gv)
+            Return Lich_giaovien(idx_gv, True)
         End Function
 
         Public Function Lich_phong_print(idx_phong As Integer) As DataTable
-            Return Lich_phong(idx_phong)
+            Return Lich_phong(idx_phong, True)
         End Function
 
         ' ---- placing ----
