@@ -203,4 +203,45 @@ Public Class TimetableJobTests
                    End Try
                End Sub)
     End Sub
+    <Fact>
+    Public Sub XepGiaoVien_GivesTheSessionTheDepartmentsLecturerDroppedOnIt_WhichTheSaveKeeps()
+        OnWeek(Sub(frm, ids)
+                   Const gv As String = "00000000-0000-0000-0000-00000000f202"
+                   Dim bm = Ins("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn việc TKB')")
+                   Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE ID_mon = " & ids(6))
+                   Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'" & gv & "', N'GV-XG', N'Giảng viên xếp', " & bm & ", 1)")
+                   ' a session of the subject placed on Thursday has its lecturer already
+                   Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich, ID_cb) VALUES (" & ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & ids(2) & ", 3, 0, 2, 0, 2, 1, N'GV-KHAC')")
+                   Try
+                       SelectClassWithSession(frm, ids)
+                       Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                         Dim d = TryCast(f, frmPhanGiaoVienTKB)
+                                                                         If d Is Nothing Then Return False
+                                                                         Try
+                                                                             d.cmbID_bm.SelectedValue = bm
+                                                                             ' the department's lecturer is dragged (as the lecturer grid's mouse move starts it) onto the unplaced session
+                                                                             Dim g = d.fgGiaoVien
+                                                                             For Each field In {Tuple.Create("ID_cb", g(g.Rows.Fixed, "ID_cb")), Tuple.Create("Ho_ten", g(g.Rows.Fixed, "Ho_ten")), Tuple.Create("Drop", CObj(True))}
+                                                                                 d.GetType().GetField(field.Item1, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(d, field.Item2)
+                                                                             Next
+                                                                             Dim r = d.fgLop.GetCellRect(1, 1, True), pt = d.fgLop.PointToScreen(New Point(r.X + 2, r.Y + 2))
+                                                                             GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.fgLop,
+                                                                                 {New DragEventArgs(New DataObject("x"), 0, pt.X, pt.Y, DragDropEffects.Copy, DragDropEffects.Copy)})
+                                                                             d.cmdSave.PerformClick()
+                                                                         Finally
+                                                                             d.Close()
+                                                                         End Try
+                                                                         Return True
+                                                                     End Function)
+                           frm.cmdXepGiaoVien.PerformClick()
+                           frm.cmdSave.PerformClick()
+                           Assert.Equal({"Thông báo: Đã lưu thành công !", "Thông báo: Đã ghi thành công !!!"}, answer.Seen.Skip(1))
+                       End Using
+                       Assert.Equal(gv & " GV-KHAC", Rows("SELECT ID_cb FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2) & " ORDER BY Thu"))
+                   Finally
+                       Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+                       Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & bm)
+                   End Try
+               End Sub)
+    End Sub
 End Class

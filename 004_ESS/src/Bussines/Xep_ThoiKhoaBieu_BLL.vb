@@ -97,9 +97,9 @@ Namespace ESS.Bussines
             Return mGv
         End Function
 
-        ' Lecturers of a department (0 = all) with ID_cb, Ten_giaovien.
+        ' Lecturers of a department (0 = all) with ID_cb, Ten_giaovien (and STT, Ma_cb, Ho_ten as the lecturer assignment grid shows them).
         Public Function Danhsach_giaovien(ID_bm As Object) As DataTable
-            Return Q("SELECT ID_cb, Ho_ten AS Ten_giaovien FROM PLAN_GiaoVien WHERE ISNULL(Active,1) = 1 AND (@b = 0 OR ID_bm = @b) ORDER BY Ho_ten", P("@b", If(IsNumeric(ID_bm), CInt(ID_bm), 0)))
+            Return Q("SELECT ROW_NUMBER() OVER (ORDER BY Ho_ten) AS STT, ID_cb, Ma_cb, Ho_ten, Ho_ten AS Ten_giaovien FROM PLAN_GiaoVien WHERE ISNULL(Active,1) = 1 AND (@b = 0 OR ID_bm = @b) ORDER BY Ho_ten", P("@b", If(IsNumeric(ID_bm), CInt(ID_bm), 0)))
         End Function
 
         Public Function Danhsach_phong() As DataTable
@@ -110,6 +110,12 @@ Namespace ESS.Bussines
         ' The sessions of the week of a department's subjects (0 = all), for assigning lecturers.
         Public Function Danhsach_sukien(ID_bm As Object) As DataTable
             Dim dt As DataTable = List_su_kien()
+            ' the lecturer assignment grid also shows each session's lecturer and kind, and sorts by the day
+            dt.Columns.Add("Thu_Int", GetType(Integer)) : dt.Columns.Add("Ho_ten", GetType(String)) : dt.Columns.Add("Loai_tiet", GetType(Integer)) : dt.Columns.Add("ID_cb", GetType(String))
+            For Each r As DataRow In dt.Rows
+                Dim i As Integer = N(r("STT"))
+                r("Thu_Int") = ds_sukiens.Items(i).Thu : r("Ho_ten") = ds_sukiens.Ten_giaovien(i) : r("Loai_tiet") = ds_sukiens.Items(i).Loai_tiet : r("ID_cb") = ds_sukiens.Items(i).ID_cb
+            Next
             Dim bm As Integer = If(IsNumeric(ID_bm), CInt(ID_bm), 0)
             If bm = 0 Then Return dt
             Dim mons As New HashSet(Of Integer)(Q("SELECT ID_mon FROM dmMonHoc WHERE ID_bm = @b", P("@b", bm)).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))))

@@ -168,29 +168,28 @@ Namespace ESS.Bussines
             Return Move(Function(s) s.ID_phong = id, Thu_des, Ca_des, Thu_src, Ca_src)
         End Function
 
-        ' ---- lecturer assignment of the week's sessions (STT = session index) ----
-        Private mGvChon As String = "", mGvTen As String = ""
+        ' ---- lecturer assignment of the week's sessions (STT = session index): the lecturer dropped on a session is given to it by
+        ' Update_Phan_Giaovien (the dialog's save) ----
+        Private ReadOnly mGvChon As New Dictionary(Of Integer, Tuple(Of String, String))
 
-        ' True when the lecturer already teaches a class other than ID_lop at a time the class's sessions use.
-        Public Function KiemtraTrung_Giaovien(ID_cb As String, ID_lop As Integer) As Boolean
-            Return ds_sukiens.Items.Where(Function(s) s.ID_lop = ID_lop AndAlso s.Thu >= 0).Any(Function(s) ds_sukiens.Items.Any(Function(o) o.ID_cb = ID_cb AndAlso o.ID_lop <> ID_lop AndAlso
-                Not SameEvent(o, s) AndAlso Overlap(o, s.Thu, s.Tiet, s.So_tiet)))
+        ' True when the lecturer already teaches another session at the time session STT takes.
+        Public Function KiemtraTrung_Giaovien(ID_cb As String, STT As Integer) As Boolean
+            Dim s = ds_sukiens.Items(STT)
+            Return s.Thu >= 0 AndAlso ds_sukiens.Items.Any(Function(o) o IsNot s AndAlso o.ID_cb = ID_cb AndAlso Not SameEvent(o, s) AndAlso Overlap(o, s.Thu, s.Tiet, s.So_tiet))
         End Function
 
-        ' Chooses the lecturer that Update_Phan_Giaovien gives to sessions; unassigned sessions of the class get it now.
-        Public Sub Phan_Giaovien(ID_cb As String, Ho_ten As String, ID_lop As Integer)
-            mGvChon = If(ID_cb, "") : mGvTen = If(Ho_ten, "")
-            For i As Integer = 0 To ds_sukiens.Count - 1
-                If ds_sukiens.Items(i).ID_lop = ID_lop AndAlso ds_sukiens.Items(i).ID_cb = "" Then Update_Phan_Giaovien(i)
-            Next
+        Public Sub Phan_Giaovien(ID_cb As String, Ho_ten As String, STT As Integer)
+            mGvChon(STT) = Tuple.Create(If(ID_cb, ""), If(Ho_ten, ""))
         End Sub
 
         Public Sub Update_Phan_Giaovien(STT As Integer)
-            ds_sukiens.Items(STT).ID_cb = mGvChon : ds_sukiens.Ten_giaovien(STT) = mGvTen
+            If Not mGvChon.ContainsKey(STT) Then Return
+            ds_sukiens.Items(STT).ID_cb = mGvChon(STT).Item1 : ds_sukiens.Ten_giaovien(STT) = mGvChon(STT).Item2
             TKB_change = True
         End Sub
 
         Public Sub Huy_Phan_Giaovien(STT As Integer)
+            mGvChon.Remove(STT)
             ds_sukiens.Items(STT).ID_cb = "" : ds_sukiens.Ten_giaovien(STT) = ""
             TKB_change = True
         End Sub
