@@ -244,4 +244,55 @@ Public Class TimetableJobTests
                    End Try
                End Sub)
     End Sub
+    ' Drops a row of a list onto the cell of the column in the last row that a screen's grid shows, as a drag from the list ends.
+    Private Shared Sub DropOnCell(grid As Control, column As DevExpress.XtraGrid.Columns.GridColumn, row As DataRow)
+        Dim host = grid.Controls.OfType(Of DataGridView)().First()
+        Dim col = host.Columns(column.Name)
+        host.FirstDisplayedScrollingColumnIndex = col.Index
+        Dim cell = host.GetCellDisplayRectangle(col.Index, host.Rows.Count - 1, False), pt = host.PointToScreen(New Point(cell.X + 2, cell.Y + 2))
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid,
+            {New DragEventArgs(New DataObject(row), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+    End Sub
+
+    <Fact>
+    Public Sub LopVaLichBoSungKienThuc_GivesTheSessionTheLecturerAndRoomDroppedOnIt()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim namHoc As String = year & "-" & (year + 1)
+        Dim kh = Ins("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim ky = Ins("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & namHoc & "', 1, '2031-07-01', '2031-07-14', 1, 2)")
+        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'BS-J1', N'Môn bổ sung việc')")
+        Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & mon & ", " & ky & ", 2)")
+        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & mtc & ", N'BS-J1-01', 0)")
+        Dim cs = Ins("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'Cơ sở việc')")
+        Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong, ID_co_so) VALUES (N'P-BS1', " & cs & ")")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'990202', N'GV-BS', N'Giảng viên bổ sung', 1)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay, Ca_hoc) VALUES (" & ltc & ", -1, -1, 5, 1, 2, '2031-07-01', '2031-07-14', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_QuanLyLopVaLichMonBoSungKienThuc(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = year - 1
+                frm.cmbNamHoc.SelectedValue = year
+                frm.luDot.EditValue = ky
+                frm.grvDanhSachLop.FocusedRowHandle = 0
+                frm.grvDanhSachLop.SelectRow(0)
+                Dim view = frm.grvDanhSachSuKien
+                DropOnCell(frm.grcDanhSachSuKien, view.Columns("Ho_ten"), CType(frm.grcGiaoVien.DataSource, DataTable).Select("ID_cb = '990202'").Single())
+                DropOnCell(frm.grcDanhSachSuKien, view.Columns("So_phong"), CType(frm.grcPhongHoc.DataSource, DataTable).Select("ID_phong = " & ph).Single())
+                Assert.Equal({"GV-BS", "Giảng viên bổ sung", "P-BS1"}, {"Ma_cb", "Ho_ten", "So_phong"}.Select(Function(c) CStr(view.GetRowCellValue(0, c))))
+                Assert.Empty(answer.Seen)
+            End Using
+            Assert.Equal("990202." & ph, Rows("SELECT ID_cb, ID_phong FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ltc))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ltc)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'990202'")
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ph)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & cs)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & mtc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
+        End Try
+    End Sub
 End Class
