@@ -103,7 +103,7 @@ Public Class TimetableJobTests
                End Sub)
     End Sub
     <Fact>
-    Public Sub CreateTKBTinChi_MakesTheTermsCreditClassOfEachClassSubjectWithItsSessions()
+    Public Sub CreateTKBTinChi_MakesTheTermsCreditClassOfEachClassSubjectWithItsSessions_WhichTheRegistrationFills()
         OnWeek(Sub(frm, ids)
                    ' the class (of a major, one student) has the subject (3 credits in its program) planned in weeks 1-2 and placed
                    ' on Tuesday, periods 1-3 of week 2, in room 7
@@ -121,7 +121,11 @@ Public Class TimetableJobTests
                        Assert.Equal("TKB-J1.0.0.0", Rows("SELECT Ky_hieu_lop_tc, m.So_tien, p.ID_he, p.Khoa_hoc FROM PLAN_MonTinChi_TC m JOIN PLAN_PhamViDangKy_TC p ON p.ID_mon_tc = m.ID_mon_tc WHERE m.ID_mon = " & ids(6)))
                        Assert.Equal("1.1.6." & ids(4), Rows("SELECT STT_lop, So_sv_min, So_sv_max, Nhom_dang_ky FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc))
                        Assert.Equal("1.0.3.7.2091-09-03.2091-09-16", Rows("SELECT Thu, Tiet, So_tiet, ID_phong, Tu_ngay, Den_ngay FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc & ")"))
+                       ' the automatic registration enrols the class's student in it
+                       frm.ĐăngKýTínChỉTựĐộngToolStripMenuItem.PerformClick()
+                       Assert.Equal(sv & ".True", Rows("SELECT ID_sv, Duyet FROM STU_DanhSachLopTinChi WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc & ")"))
                    Finally
+                       Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'" & sv & "'")
                        Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc & ")")
                        Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc)
                        Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc IN " & tc)
