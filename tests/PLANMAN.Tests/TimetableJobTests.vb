@@ -299,4 +299,24 @@ Public Class TimetableJobTests
             Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
         End Try
     End Sub
+    <Fact>
+    Public Sub CutAndPaste_MovesTheClassesSessionToTheCellChosen_WhichTheSaveKeeps()
+        OnWeek(Sub(frm, ids)
+                   ' the class's session placed on Tuesday, periods 1-2, is cut (x) and pasted (v) on Wednesday, period 1
+                   Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich) VALUES (" & ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & ids(2) & ", 1, 0, 2, 0, 1, 1)")
+                   frm.cmbTuan.SelectedValue = ids(1)
+                   frm.cmbTuan.SelectedValue = ids(2)
+                   Dim fg = frm.fgLop, r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, 0)) = "TKB-L1")
+                   Using answer As New TimetableGridTests.Modals()
+                       For Each k In {Tuple.Create("1.0", "x"c), Tuple.Create("2.0", "v"c)}
+                           fg.Select(r, fg.Cols.IndexOf(k.Item1))
+                           GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(fg, {New KeyPressEventArgs(k.Item2)})
+                       Next
+                       Assert.Equal(CObj("TKB-J1" & vbCrLf), fg(r, "2.0"))
+                       frm.cmdSave.PerformClick()
+                       Assert.Equal({"Thông báo: Đã chuyển xong giữa 2 ô lịch !", "Thông báo: Đã ghi thành công !!!"}, answer.Seen)
+                   End Using
+                   Assert.Equal("2.0.2", Rows("SELECT Thu, Tiet, So_tiet FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2)))
+               End Sub)
+    End Sub
 End Class

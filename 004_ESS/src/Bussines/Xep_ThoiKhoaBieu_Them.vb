@@ -145,7 +145,8 @@ Namespace ESS.Bussines
             mNotes.Clear()
         End Sub
 
-        ' Moves the owner's lesson at (Thu_src, Ca_src) to (Thu_des, Ca_des) when it fits there; True when moved.
+        ' Moves the owner's lesson at (Thu_src, Ca_src) to (Thu_des, Ca_des) when it fits there; True when moved. The screens give the
+        ' cut cell first, then the cell it is pasted on.
         Private Function Move(pick As Func(Of Su_kien, Boolean), Thu_des As Integer, Ca_des As Integer, Thu_src As Integer, Ca_src As Integer) As Boolean
             Dim i As Integer = ds_sukiens.Items.FindIndex(Function(s) pick(s) AndAlso s.Thu = Thu_src AndAlso s.Tiet <= Ca_src AndAlso Ca_src < s.Tiet + Math.Max(s.So_tiet, 1))
             If i < 0 OrElse ds_sukiens.Items(i).Locked OrElse Able_to_Sched(i, Thu_des, Ca_des) <> -1 Then Return False
@@ -153,17 +154,17 @@ Namespace ESS.Bussines
             Return True
         End Function
 
-        Public Function Move_lp(idx_lop As Integer, Thu_des As Integer, Ca_des As Integer, Thu_src As Integer, Ca_src As Integer) As Boolean
+        Public Function Move_lp(idx_lop As Integer, Thu_src As Integer, Ca_src As Integer, Thu_des As Integer, Ca_des As Integer) As Boolean
             Dim id As Integer = LopAt(idx_lop)
             Return Move(Function(s) s.ID_lop = id, Thu_des, Ca_des, Thu_src, Ca_src)
         End Function
 
-        Public Function Move_gv(idx_gv As Integer, Thu_des As Integer, Ca_des As Integer, Thu_src As Integer, Ca_src As Integer) As Boolean
+        Public Function Move_gv(idx_gv As Integer, Thu_src As Integer, Ca_src As Integer, Thu_des As Integer, Ca_des As Integer) As Boolean
             Dim id As String = GvAt(idx_gv)
             Return Move(Function(s) s.ID_cb = id, Thu_des, Ca_des, Thu_src, Ca_src)
         End Function
 
-        Public Function Move_ph(idx_phong As Integer, Thu_des As Integer, Ca_des As Integer, Thu_src As Integer, Ca_src As Integer) As Boolean
+        Public Function Move_ph(idx_phong As Integer, Thu_src As Integer, Ca_src As Integer, Thu_des As Integer, Ca_des As Integer) As Boolean
             Dim id As Integer = PhongAt(idx_phong)
             Return Move(Function(s) s.ID_phong = id, Thu_des, Ca_des, Thu_src, Ca_src)
         End Function
