@@ -319,4 +319,36 @@ Public Class TimetableJobTests
                    Assert.Equal("2.0.2", Rows("SELECT Thu, Tiet, So_tiet FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2)))
                End Sub)
     End Sub
+    <Fact>
+    Public Sub SuKienDoubleClick_GivesTheSessionTheLecturerRoomAndShiftChosen_WhichTheSaveKeeps()
+        OnWeek(Sub(frm, ids)
+                   ' two sessions of the subject with their lecturers (A, B); the first gets lecturer B, a room and the afternoon
+                   Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-MAN')")
+                   Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'GV-A', N'GV-A', N'Giảng viên A', 1), (N'GV-B', N'GV-B', N'Giảng viên B', 1)")
+                   Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich, ID_cb) VALUES (" & ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & ids(2) & ", -1, -1, 2, 0, 1, 0, N'GV-A'), (" &
+                                   ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & ids(2) & ", -1, -1, 2, 0, 2, 0, N'GV-B')")
+                   Try
+                       frm.cmbTuan.SelectedValue = ids(1)
+                       frm.cmbTuan.SelectedValue = ids(2)
+                       frm.TabControl1.SelectedIndex = 3
+                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.TabControl1, {EventArgs.Empty})
+                       Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                         Dim d = TryCast(f, frmTKB_manual)
+                                                                         If d Is Nothing Then Return False
+                                                                         d.cboGiao_vien.SelectedValue = "GV-B" : d.cboPhong_hoc.SelectedValue = ph : d.cboCa_hoc.SelectedIndex = 1
+                                                                         d.cmdSave.PerformClick()
+                                                                         Return True
+                                                                     End Function)
+                           frm.fgSuKien.Select(1, 1)
+                           GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.fgSuKien, {EventArgs.Empty})
+                           frm.cmdSave.PerformClick()
+                           Assert.Equal({"Thông báo: Đã thay đổi xong thông tin về sự kiện này !", "Thông báo: Đã ghi thành công !!!"}, answer.Seen.Skip(1))
+                       End Using
+                       Assert.Equal("1.GV-B." & ph & ".1 2.GV-B..0", Rows("SELECT Top_thu, ID_cb, ID_phong, Ca_hoc FROM PLAN_Sukiens WHERE ID_kh_tuan = " & ids(2) & " ORDER BY Top_thu"))
+                   Finally
+                       Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb IN (N'GV-A', N'GV-B')")
+                       Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ph)
+                   End Try
+               End Sub)
+    End Sub
 End Class

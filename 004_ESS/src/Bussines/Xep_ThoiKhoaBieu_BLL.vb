@@ -93,6 +93,7 @@ Namespace ESS.Bussines
                 Next
                 mGv.DefaultView.Sort = "Ten_giaovien"
                 mGv = mGv.DefaultView.ToTable
+                mGv.Columns.Add("ID_canbo", GetType(String), "ID_cb") ' the session dialog's lecturer list takes its value by this name
             End If
             Return mGv
         End Function
@@ -110,11 +111,11 @@ Namespace ESS.Bussines
         ' The sessions of the week of a department's subjects (0 = all), for assigning lecturers.
         Public Function Danhsach_sukien(ID_bm As Object) As DataTable
             Dim dt As DataTable = List_su_kien()
-            ' the lecturer assignment grid also shows each session's lecturer and kind, and sorts by the day
-            dt.Columns.Add("Thu_Int", GetType(Integer)) : dt.Columns.Add("Ho_ten", GetType(String)) : dt.Columns.Add("Loai_tiet", GetType(Integer)) : dt.Columns.Add("ID_cb", GetType(String))
+            ' the lecturer assignment grid also shows each session's lecturer, and sorts by the day
+            dt.Columns.Add("Thu_Int", GetType(Integer)) : dt.Columns.Add("Ho_ten", GetType(String)) : dt.Columns.Add("ID_cb", GetType(String))
             For Each r As DataRow In dt.Rows
                 Dim i As Integer = N(r("STT"))
-                r("Thu_Int") = ds_sukiens.Items(i).Thu : r("Ho_ten") = ds_sukiens.Ten_giaovien(i) : r("Loai_tiet") = ds_sukiens.Items(i).Loai_tiet : r("ID_cb") = ds_sukiens.Items(i).ID_cb
+                r("Thu_Int") = ds_sukiens.Items(i).Thu : r("Ho_ten") = ds_sukiens.Ten_giaovien(i) : r("ID_cb") = ds_sukiens.Items(i).ID_cb
             Next
             Dim bm As Integer = If(IsNumeric(ID_bm), CInt(ID_bm), 0)
             If bm = 0 Then Return dt
@@ -128,7 +129,11 @@ Namespace ESS.Bussines
 
         ' All sessions: STT (index), class, subject, lecturer, room, day, period, length.
         Public Function List_su_kien() As DataTable
-            Return SessionTable(Function(s) True)
+            Dim dt As DataTable = SessionTable(Function(s) True)
+            ' the event grid names the group Top_thu and shows the kind of periods
+            dt.Columns("Top").ColumnName = "Top_thu" : dt.Columns.Add("Loai_tiet", GetType(Integer))
+            For Each r As DataRow In dt.Rows : r("Loai_tiet") = ds_sukiens.Items(N(r("STT"))).Loai_tiet : Next
+            Return dt
         End Function
 
         Private Function SessionTable(pick As Func(Of Su_kien, Boolean)) As DataTable
