@@ -351,4 +351,32 @@ Public Class TimetableJobTests
                    End Try
                End Sub)
     End Sub
+    <Fact>
+    Public Sub InTheoThu_PrintsTheWeekByClassLecturerAndRoom()
+        OnWeek(Sub(frm, ids)
+                   Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-THU')")
+                   Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'GV-THU', N'GV-THU', N'Giảng viên thứ', 1)")
+                   Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich, ID_cb, ID_phong) VALUES (" & ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & ids(2) & ", 1, 0, 2, 0, 1, 1, N'GV-THU', " & ph & ")")
+                   Try
+                       frm.cmbTuan.SelectedValue = ids(1)
+                       frm.cmbTuan.SelectedValue = ids(2)
+                       ' each tab's print: its title, and the row of the class / lecturer / room with the session in Tuesday's periods 1-2
+                       For Each pr In {Tuple.Create(0, "TKB-L1", "THỜI KHÓA BIỂU CHI TIẾT TOÀN TRƯỜNG", "TKB-J1 P-THU"), Tuple.Create(1, "Giảng viên thứ", "THỜI KHÓA BIỂU THEO GIÁO VIÊN TUẦN THỨ 2", "TKB-L1 TKB-J1 P-THU"),
+                                        Tuple.Create(2, "P-THU", "THỜI KHÓA BIỂU THEO PHÒNG TUẦN THỨ 2", "TKB-L1 TKB-J1")}
+                           frm.TabControl1.SelectedIndex = pr.Item1
+                           GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.TabControl1, {EventArgs.Empty})
+                           Using shown As New TimetableGridTests.Modals()
+                               frm.InTheoMẫuTKBTheoThứToolStripMenuItem.PerformClick()
+                               Assert.Empty(shown.Seen)
+                           End Using
+                           Dim texts = TimetableGridTests.ReportTexts()
+                           Assert.Contains(pr.Item3, texts)
+                           Assert.Equal({"", pr.Item4, pr.Item4, ""}, texts.SkipWhile(Function(t) t <> pr.Item2).Skip(4).Take(4))
+                       Next
+                   Finally
+                       Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'GV-THU'")
+                       Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ph)
+                   End Try
+               End Sub)
+    End Sub
 End Class
