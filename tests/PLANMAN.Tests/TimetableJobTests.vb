@@ -352,7 +352,7 @@ Public Class TimetableJobTests
                End Sub)
     End Sub
     <Fact>
-    Public Sub InTheoThu_PrintsTheWeekByClassLecturerAndRoom()
+    Public Sub InTheoThu_PrintsTheWeekByClassLecturerAndRoom_AndTheSelectedClassesWeek()
         OnWeek(Sub(frm, ids)
                    Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-THU')")
                    Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'GV-THU', N'GV-THU', N'Giảng viên thứ', 1)")
@@ -373,6 +373,15 @@ Public Class TimetableJobTests
                            Assert.Contains(pr.Item3, texts)
                            Assert.Equal({"", pr.Item4, pr.Item4, ""}, texts.SkipWhile(Function(t) t <> pr.Item2).Skip(4).Take(4))
                        Next
+                       ' the selected class's week by day
+                       frm.TabControl1.SelectedIndex = 0
+                       GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.TabControl1, {EventArgs.Empty})
+                       frm.fgLop.Select(Enumerable.Range(frm.fgLop.Rows.Fixed, frm.fgLop.Rows.Count - frm.fgLop.Rows.Fixed).Single(Function(i) CStr(frm.fgLop(i, 0)) = "TKB-L1"), 1)
+                       frm.print_TKB_Lop.PerformClick()
+                       Dim week = TimetableGridTests.ReportTexts()
+                       Dim cell = String.Concat(Enumerable.Repeat(vbCrLf & "TKB-J1" & vbCrLf & "P-THU", 2))
+                       Assert.Contains("LỚP: TKB-L1", week)
+                       Assert.Equal({"", "", cell, ""}, week.Skip(week.LastIndexOf("Chiều") + 1).Take(4))
                    Finally
                        Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'GV-THU'")
                        Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ph)
