@@ -388,4 +388,29 @@ Public Class TimetableJobTests
                    End Try
                End Sub)
     End Sub
+    <Fact>
+    Public Sub LocTheoHe_ShowsOnlyTheClassesOfTheLevelChosen()
+        OnWeek(Sub(frm, ids)
+                   ' a class of another level also has a session of the subject this week
+                   Dim he2 = Ins("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'TKB2', N'Hệ khác TKB')")
+                   Dim lop2 = Ins("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & he2 & ", 2091, 0)")
+                   Dim km2 = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & lop2 & ", " & ids(6) & ", 1, N'2091-2092')")
+                   For Each k In {Tuple.Create(ids(7), ids(4)), Tuple.Create(km2, lop2)}
+                       Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich) VALUES (" & k.Item1 & ", " & k.Item2 & ", " & ids(6) & ", " & ids(2) & ", 1, 0, 2, 0, 1, 1)")
+                   Next
+                   Try
+                       frm.cmbTuan.SelectedValue = ids(1)
+                       frm.cmbTuan.SelectedValue = ids(2)
+                       Dim classes = Function() Enumerable.Range(frm.fgLop.Rows.Fixed, frm.fgLop.Rows.Count - frm.fgLop.Rows.Fixed).Select(Function(i) CStr(frm.fgLop(i, 0))).ToArray()
+                       Assert.Equal({"TKB-L1", "TKB-L2"}, classes())
+                       frm.cmbID_he.SelectedValue = ids(3)
+                       Assert.Equal({"TKB-L1"}, classes())
+                   Finally
+                       Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_mon = " & km2)
+                       Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & km2)
+                       Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & lop2)
+                       Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & he2)
+                   End Try
+               End Sub)
+    End Sub
 End Class
