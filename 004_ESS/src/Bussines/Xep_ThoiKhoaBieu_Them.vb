@@ -40,8 +40,26 @@ Namespace ESS.Bussines
             Return Q(PlanWeek & "AND km.ID_mon = @m AND km.ID_lop = @l", P("@t", ID_kh_tuan), P("@m", ID_mon), P("@l", ID_lop))
         End Function
 
+        ' The week's practice periods of a class's subject, one row per practice group (Top_thu 1 .. So_top) with the group's room and
+        ' lecturer (PLAN_PhanPhongThucHanh), else the plan's.
         Public Function DanhSach_SotietThucHanh_KeHoach_CuaTuanChon(ID_kh_tuan As Integer, ID_mon As Integer, ID_lop As Integer) As DataTable
-            Return Q(PlanWeek & "AND km.ID_mon = @m AND km.ID_lop = @l AND ISNULL(c.So_tiet_thuc_hanh,0) > 0", P("@t", ID_kh_tuan), P("@m", ID_mon), P("@l", ID_lop))
+            Dim plans As DataTable = Q(PlanWeek & "AND km.ID_mon = @m AND km.ID_lop = @l AND ISNULL(c.So_tiet_thuc_hanh,0) > 0", P("@t", ID_kh_tuan), P("@m", ID_mon), P("@l", ID_lop))
+            Dim pp As DataTable = Q("SELECT ID_kh_mon, Top_thu, ID_phong, ID_cb FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = @m AND ID_lop = @l)", P("@m", ID_mon), P("@l", ID_lop))
+            Dim dt As DataTable = plans.Clone
+            dt.Columns.Add("Top_thu", GetType(Integer))
+            For Each c As DataColumn In dt.Columns : c.ReadOnly = False : Next
+            For Each r As DataRow In plans.Rows
+                Dim tops As Integer = Math.Max(N(r("So_top")), 1)
+                For t As Integer = 1 To tops
+                    Dim nr As DataRow = dt.Rows.Add(r.ItemArray)
+                    nr("Top_thu") = t : nr("So_top") = tops
+                    For Each g In pp.Select("ID_kh_mon = " & N(r("ID_kh_mon")) & " AND Top_thu = " & t)
+                        If N(g("ID_phong")) > 0 Then nr("ID_phong") = g("ID_phong")
+                        If Str(g("ID_cb")) <> "" Then nr("ID_cb") = g("ID_cb")
+                    Next
+                Next
+            Next
+            Return dt
         End Function
 
         ' The sessions of a class's subject in a week (lecture ones / practice ones).
@@ -127,7 +145,8 @@ Namespace ESS.Bussines
             mNotes.Clear()
         End Sub
 
-        ' Moves the owner's lesson at (Thu_src, Ca_src) to (Thu_des, Ca_des) when it fits there; True when moved.
+        ' Moves the owner's lesson at (Thu_src, Ca_src) to (Thu_des, Ca_des) when it fits there; True when moved. The screens give the
+        ' cut cell first, then the cell it is pasted on.
         Private Function Move(pick As Func(Of Su_kien, Boolean), Thu_des As Integer, Ca_des As Integer, Thu_src As Integer, Ca_src As Integer) As Boolean
             Dim i As Integer = ds_sukiens.Items.FindIndex(Function(s) pick(s) AndAlso s.Thu = Thu_src AndAlso s.Tiet <= Ca_src AndAlso Ca_src < s.Tiet + Math.Max(s.So_tiet, 1))
             If i < 0 OrElse ds_sukiens.Items(i).Locked OrElse Able_to_Sched(i, Thu_des, Ca_des) <> -1 Then Return False
@@ -135,44 +154,43 @@ Namespace ESS.Bussines
             Return True
         End Function
 
-        Public Function Move_lp(idx_lop As Integer, Thu_des As Integer, Ca_des As Integer, Thu_src As Integer, Ca_src As Integer) As Boolean
+        Public Function Move_lp(idx_lop As Integer, Thu_src As Integer, Ca_src As Integer, Thu_des As Integer, Ca_des As Integer) As Boolean
             Dim id As Integer = LopAt(idx_lop)
             Return Move(Function(s) s.ID_lop = id, Thu_des, Ca_des, Thu_src, Ca_src)
         End Function
 
-        Public Function Move_gv(idx_gv As Integer, Thu_des As Integer, Ca_des As Integer, Thu_src As Integer, Ca_src As Integer) As Boolean
+        Public Function Move_gv(idx_gv As Integer, Thu_src As Integer, Ca_src As Integer, Thu_des As Integer, Ca_des As Integer) As Boolean
             Dim id As String = GvAt(idx_gv)
             Return Move(Function(s) s.ID_cb = id, Thu_des, Ca_des, Thu_src, Ca_src)
         End Function
 
-        Public Function Move_ph(idx_phong As Integer, Thu_des As Integer, Ca_des As Integer, Thu_src As Integer, Ca_src As Integer) As Boolean
+        Public Function Move_ph(idx_phong As Integer, Thu_src As Integer, Ca_src As Integer, Thu_des As Integer, Ca_des As Integer) As Boolean
             Dim id As Integer = PhongAt(idx_phong)
             Return Move(Function(s) s.ID_phong = id, Thu_des, Ca_des, Thu_src, Ca_src)
         End Function
 
-        ' ---- lecturer assignment of the week's sessions (STT = session index) ----
-        Private mGvChon As String = "", mGvTen As String = ""
+        ' ---- lecturer assignment of the week's sessions (STT = session index): the lecturer dropped on a session is given to it by
+        ' Update_Phan_Giaovien (the dialog's save) ----
+        Private ReadOnly mGvChon As New Dictionary(Of Integer, Tuple(Of String, String))
 
-        ' True when the lecturer already teaches a class other than ID_lop at a time the class's sessions use.
-        Public Function KiemtraTrung_Giaovien(ID_cb As String, ID_lop As Integer) As Boolean
-            Return ds_sukiens.Items.Where(Function(s) s.ID_lop = ID_lop AndAlso s.Thu >= 0).Any(Function(s) ds_sukiens.Items.Any(Function(o) o.ID_cb = ID_cb AndAlso o.ID_lop <> ID_lop AndAlso
-                Not SameEvent(o, s) AndAlso Overlap(o, s.Thu, s.Tiet, s.So_tiet)))
+        ' True when the lecturer already teaches another session at the time session STT takes.
+        Public Function KiemtraTrung_Giaovien(ID_cb As String, STT As Integer) As Boolean
+            Dim s = ds_sukiens.Items(STT)
+            Return s.Thu >= 0 AndAlso ds_sukiens.Items.Any(Function(o) o IsNot s AndAlso o.ID_cb = ID_cb AndAlso Not SameEvent(o, s) AndAlso Overlap(o, s.Thu, s.Tiet, s.So_tiet))
         End Function
 
-        ' Chooses the lecturer that Update_Phan_Giaovien gives to sessions; unassigned sessions of the class get it now.
-        Public Sub Phan_Giaovien(ID_cb As String, Ho_ten As String, ID_lop As Integer)
-            mGvChon = If(ID_cb, "") : mGvTen = If(Ho_ten, "")
-            For i As Integer = 0 To ds_sukiens.Count - 1
-                If ds_sukiens.Items(i).ID_lop = ID_lop AndAlso ds_sukiens.Items(i).ID_cb = "" Then Update_Phan_Giaovien(i)
-            Next
+        Public Sub Phan_Giaovien(ID_cb As String, Ho_ten As String, STT As Integer)
+            mGvChon(STT) = Tuple.Create(If(ID_cb, ""), If(Ho_ten, ""))
         End Sub
 
         Public Sub Update_Phan_Giaovien(STT As Integer)
-            ds_sukiens.Items(STT).ID_cb = mGvChon : ds_sukiens.Ten_giaovien(STT) = mGvTen
+            If Not mGvChon.ContainsKey(STT) Then Return
+            ds_sukiens.Items(STT).ID_cb = mGvChon(STT).Item1 : ds_sukiens.Ten_giaovien(STT) = mGvChon(STT).Item2
             TKB_change = True
         End Sub
 
         Public Sub Huy_Phan_Giaovien(STT As Integer)
+            mGvChon.Remove(STT)
             ds_sukiens.Items(STT).ID_cb = "" : ds_sukiens.Ten_giaovien(STT) = ""
             TKB_change = True
         End Sub
