@@ -30,13 +30,15 @@ Namespace ESS.Bussines
         Private Const SelectMon As String =
             "SELECT km.ID_kh_mon, ISNULL(lg.ID_kh_mons, '') AS ID_kh_mons, km.ID_lop, ISNULL(lg.ID_lops, '') AS ID_lops, l.Ten_lop, km.ID_mon, m.Ky_hieu, m.Ten_mon, km.STT_mon, " &
             "km.So_hoc_trinh, km.Ly_thuyet, km.Thuc_hanh, km.Bai_tap, km.Bai_tap_lon, km.Thuc_tap, km.So_top, km.So_lop_lt AS So_lop_LT, km.Tong_so_tiet, km.Hoc_ky, km.Nam_hoc, " &
-            "km.ID_cb, gv.Ma_cb, gv.Ho_ten, km.ID_cb2, km.ID_cb3, ISNULL(km.ID_phong_hoc, 0) AS ID_phong_hoc, ph.So_phong, km.ID_lop_ghep, ISNULL(lg.Ten_lop_ghep, '') AS Ten_lop_ghep, l.ID_he, h.Ten_he, l.Khoa_hoc, l.Nien_khoa, l.ID_khoa, l.ID_chuyen_nganh, cn.Chuyen_nganh, " &
-            "m.ID_bm AS ID_bo_mon, bm.Bo_mon, l.ID_dt, l.ID_co_so_dt AS ID_co_so, l.So_sv AS Si_so, CAST(0 AS BIT) AS Chon, cn.ID_nganh, bm.ID_khoa AS ID_khoa_mon, " &
+            "ISNULL(km.ID_cb, '') AS ID_cb, gv.Ma_cb, gv.Ho_ten, km.ID_cb2, km.ID_cb3, ISNULL(km.ID_phong_hoc, 0) AS ID_phong_hoc, ph.So_phong, km.ID_lop_ghep, ISNULL(lg.Ten_lop_ghep, '') AS Ten_lop_ghep, l.ID_he, h.Ten_he, l.Khoa_hoc, l.Nien_khoa, l.ID_khoa, l.ID_chuyen_nganh, cn.Chuyen_nganh, " &
+            "m.ID_bm AS ID_bo_mon, bm.Bo_mon, l.ID_dt, ISNULL(l.ID_co_so_dt, 0) AS ID_co_so, l.So_sv AS Si_so, CAST(0 AS BIT) AS Chon, cn.ID_nganh, bm.ID_khoa AS ID_khoa_mon, " &
+            "ct.Tu_chon, ct.Tu_hoc, ct.Thao_luan, ct.Thi_nghiem, ct.Tich_hop, ct.Kiem_tra, " &
             "CAST(CASE WHEN EXISTS (SELECT 1 FROM PLAN_LopTinChi_TC t WHERE t.ID_kh_mon = km.ID_kh_mon) THEN 1 ELSE 0 END AS BIT) AS isCheckGen " &
             "FROM PLAN_KeHoachMon km JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon " &
             "LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = km.ID_cb LEFT JOIN dmPhongHoc ph ON ph.ID_phong = km.ID_phong_hoc " &
             "LEFT JOIN PLAN_LopGhep lg ON lg.ID_lop_ghep = km.ID_lop_ghep LEFT JOIN dmHe h ON h.ID_he = l.ID_he " &
-            "LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = l.ID_chuyen_nganh LEFT JOIN dmBoMon bm ON bm.ID_bm = m.ID_bm "
+            "LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = l.ID_chuyen_nganh LEFT JOIN dmBoMon bm ON bm.ID_bm = m.ID_bm " &
+            "LEFT JOIN PLAN_ChuongTrinhDaoTaoChiTiet ct ON ct.ID_dt_mon = (SELECT MIN(x.ID_dt_mon) FROM PLAN_ChuongTrinhDaoTaoChiTiet x WHERE x.ID_dt = l.ID_dt AND x.ID_mon = km.ID_mon) "
 
         Public Sub New()
         End Sub

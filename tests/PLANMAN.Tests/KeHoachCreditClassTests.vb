@@ -1,0 +1,112 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The credit classes of the subject-plan screen: made from the term's subject plans for the chosen registration period,
+' with their sessions, rooms and scopes.
+<Collection("Program")>
+Public Class KeHoachCreditClassTests
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' A term plan of namHoc (two weeks) with a registration period over them and one class planning one subject of
+    ' 30 theory periods, 3 a week in both weeks; credit classes are named <subject symbol>_<number>.
+    ' Returns {period, class, subject, plan, week 1, week 2, curriculum, rules...}.
+    Private Shared Function NewPlan(namHoc As String, code As String) As Integer()
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, 1, 2, '2090-09-04', '2090-09-17')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (Khoa_hoc) VALUES (90)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, Khoa_hoc, So_sv, Ra_truong) VALUES (N'" & code & "-LOP', " & idDt & ", 90, 40, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & code & "-M', N'Môn " & code & "')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, So_hoc_trinh, So_lop_LT, So_top) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 2, 1, 0)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & idKhMon & ", " & plan(1) & ", 3), (" & idKhMon & ", " & plan(2) & ", 3)")
+        Dim rules = {NewId("INSERT INTO PLAN_QuyDinhTenLopTinChi_TC (STT, Thanh_phan) VALUES (1, N'Ky_hieu')"), NewId("INSERT INTO PLAN_QuyDinhTenLopTinChi_TC (STT, Ten_thanh_phan, Thanh_phan) VALUES (2, N'_', N'')"), NewId("INSERT INTO PLAN_QuyDinhTenLopTinChi_TC (STT, Thanh_phan) VALUES (3, N'So_tt')")}
+        Return {ky, idLop, idMon, idKhMon, plan(1), plan(2), idDt}.Concat(rules).ToArray()
+    End Function
+
+    Private Shared Sub DeletePlan(namHoc As String, p As Integer())
+        Dim tc = "SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & p(0) & ")"
+        Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (" & tc & ")")
+        Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc IN (" & tc & ")")
+        Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc IN (" & tc & ")")
+        Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & p(0))
+        Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & p(0))
+        Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & p(3))
+        Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & p(1))
+        Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & p(2))
+        Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & p(1))
+        Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & p(6))
+        Connect.Execute("DELETE FROM PLAN_QuyDinhTenLopTinChi_TC WHERE ID IN (" & String.Join(",", p.Skip(7)) & ")")
+        PlanTests.DeleteTermPlan(namHoc)
+    End Sub
+
+    ' The screen opened on the term plan of namHoc with the registration period ky chosen.
+    Private Shared Function Open(namHoc As String, ky As Integer, seen As List(Of String)) As frmKeHoachMonChiTietList_New
+        Dim frm = PlanTests.OpenTermPlan(namHoc, seen)
+        frm.luDot.EditValue = ky
+        Return frm
+    End Function
+
+    ' Answers the option dialog (Duyệt), the questions (Yes) and the notices (OK).
+    Private Shared Function Answer(seen As List(Of String)) As Timer
+        Return PlanTests.OnModal(seen, Sub(d)
+                                           If TypeOf d Is lorlaVia_TuyChonTietKhiGenSuKien Then CType(d, lorlaVia_TuyChonTietKhiGenSuKien).btnDuyet.PerformClick() : Return
+                                           Dim b = d.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = "Yes")
+                                           If b IsNot Nothing Then b.PerformClick() Else If d.AcceptButton IsNot Nothing Then d.AcceptButton.PerformClick()
+                                       End Sub)
+    End Function
+
+    Private Shared Function Classes(ky As Integer) As List(Of String)
+        Return Connect.SelectTable("SELECT l.Ten_lop_hp, l.ID_lops, l.Tu_tuan, l.Den_tuan, (SELECT SUM(s.So_tiet) FROM PLAN_SukiensTinChi_TC s WHERE s.ID_lop_tc = l.ID_lop_tc) AS Tiet FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & ky & " ORDER BY l.ID_lop_tc").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToList()
+    End Function
+
+    ' The credit class of the focused plan, made from the credit-class tab (listed there) or from the grid's menu, and
+    ' deleted from the tab.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_CreatesTheFocusedPlansCreditClass_AndDeletesItFromTheTab()
+        Const namHoc As String = "2086-2087"
+        Dim p = NewPlan(namHoc, "TC2")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+                Dim view = frm.grvDanhSach
+                view.FocusedColumn = view.Columns("Ten_mon")
+                frm.btnTaoLopTinChi.PerformClick()
+                Assert.Equal({"TC2-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
+                view.FocusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle
+                view.FocusedRowHandle = 0
+                Assert.Equal("TC2-M_1", frm.grvLopTinChi.GetRowCellValue(0, "Ten_lop_tc"))
+                frm.btnXoaLopTinChi.PerformClick()
+                Assert.Empty(Classes(p(0)))
+                frm.btnMnTaoLopTinChiChoLop.PerformClick()
+            End Using
+            Assert.Equal({"TC2-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
+            Assert.Equal(9, seen.Count)
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
+    ' Every plan of the term without a credit class gets one, named by the naming rule, scoped to its class, with its
+    ' weekly sessions over the plan's weeks; deleting all the period's credit classes takes them away again.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_CreatesTheCreditClassesOfEveryPlan_AndDeletesThemAll()
+        Const namHoc As String = "2090-2091"
+        Dim p = NewPlan(namHoc, "TC1")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+                frm.barTaoLopTcToanBo.PerformClick()
+                Assert.Equal({"TC1-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
+                frm.barXoaTatCaLopTc.PerformClick()
+            End Using
+            Assert.Equal({"Tuỳ chọn tham số: ", "Vui lòng đọc nội dung bên dưới: ", "Thông báo: ", "Thông báo: ", "Thông báo: Thành công"}, seen.Skip(1))
+            Assert.Empty(Classes(p(0)))
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
+End Class
