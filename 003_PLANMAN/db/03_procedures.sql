@@ -434,7 +434,8 @@ CREATE PROCEDURE dbo.PLAN_LopTinChi_Load_TongHop_ByKy @Ky_dang_ky INT
 AS
 BEGIN
     SELECT CONVERT(BIT, 0) AS Chon, a.ID_lop_tc, a.ID_mon_tc, a.ID_kh_mon, a.ID_lops, a.Ten_lop_hp, a.Ten_lop_hp AS Ten_lop_tc, a.STT_lop, a.ID_cb,
-           a.Huy_lop, b.ID_mon, b.Ky_dang_ky, m.Ky_hieu, m.Ten_mon, dbo.getTenLopHanhChinhByLopTinChi(a.ID_lop_tc) AS Pham_vi
+           a.Huy_lop, b.ID_mon, b.Ky_dang_ky, m.Ky_hieu, m.Ten_mon, dbo.getTenLopHanhChinhByLopTinChi(a.ID_lop_tc) AS Pham_vi,
+           (SELECT COUNT(*) FROM dbo.PLAN_LopTinChi_TC t WHERE t.ID_lop_lt = a.ID_lop_tc AND t.isThuc_hanh = 1) AS So_nhom
     FROM dbo.PLAN_LopTinChi_TC a
     JOIN dbo.PLAN_MonTinChi_TC b ON b.ID_mon_tc = a.ID_mon_tc
     JOIN dbo.dmMonHoc m ON m.ID_mon = b.ID_mon

@@ -73,6 +73,7 @@ Public Class KeHoachCreditClassTests
             Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
                 Dim view = frm.grvDanhSach
                 view.FocusedColumn = view.Columns("Ten_mon")
+                view.FocusedRowHandle = 0
                 frm.btnTaoLopTinChi.PerformClick()
                 Assert.Equal({"TC2-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
                 view.FocusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle
@@ -83,7 +84,7 @@ Public Class KeHoachCreditClassTests
                 frm.btnMnTaoLopTinChiChoLop.PerformClick()
             End Using
             Assert.Equal({"TC2-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
-            Assert.Equal(9, seen.Count)
+            Assert.Equal(10, seen.Count)
         Finally
             DeletePlan(namHoc, p)
         End Try
