@@ -48,10 +48,18 @@ Public Class KeHoachCreditClassTests
         Return frm
     End Function
 
-    ' Answers the option dialog (Duyệt), the questions (Yes) and the notices (OK).
+    ' Answers the option dialog (Duyệt), the pickers (every plan, the first credit class), the questions (Yes) and the
+    ' notices (OK).
     Private Shared Function Answer(seen As List(Of String)) As Timer
         Return PlanTests.OnModal(seen, Sub(d)
                                            If TypeOf d Is lorlaVia_TuyChonTietKhiGenSuKien Then CType(d, lorlaVia_TuyChonTietKhiGenSuKien).btnDuyet.PerformClick() : Return
+                                           If TypeOf d Is lorlaVia_LuaChonLopMonHanhChinh Then
+                                               CType(d, lorlaVia_LuaChonLopMonHanhChinh).chkAll.Checked = True
+                                               CType(d, lorlaVia_LuaChonLopMonHanhChinh).btnLuu.PerformClick()
+                                           ElseIf TypeOf d Is lorlaVia_LuaChonLopTinChi Then
+                                               CType(d, lorlaVia_LuaChonLopTinChi).grvDanhSach.SetRowCellValue(0, "Chon", True)
+                                               CType(d, lorlaVia_LuaChonLopTinChi).btnLuu.PerformClick()
+                                           End If
                                            Dim b = d.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = "Yes")
                                            If b IsNot Nothing Then b.PerformClick() Else If d.AcceptButton IsNot Nothing Then d.AcceptButton.PerformClick()
                                        End Sub)
@@ -85,6 +93,29 @@ Public Class KeHoachCreditClassTests
             End Using
             Assert.Equal({"TC2-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
             Assert.Equal(10, seen.Count)
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
+    ' The credit classes of the plans chosen in the class picker, made with their sessions or (not following the
+    ' progress) without, and those ticked in the credit-class picker deleted.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_CreatesTheChosenPlansCreditClasses_AndDeletesTheChosenOnes()
+        Const namHoc As String = "2084-2085"
+        Dim p = NewPlan(namHoc, "TC3")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+                frm.barTaoLopTcChiDinh.PerformClick()
+                Assert.Equal({"TC3-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
+                frm.barXoaTatCaLopTcTheoLopChiDinh.PerformClick()
+                Assert.Empty(Classes(p(0)))
+                frm.barTaoLopTcChiDinhKhongTienDo.PerformClick()
+            End Using
+            Assert.Equal(11, seen.Count)
+            Assert.Equal({"TC3-M|" & p(1) & "|1|2|"}, Classes(p(0)))
         Finally
             DeletePlan(namHoc, p)
         End Try
