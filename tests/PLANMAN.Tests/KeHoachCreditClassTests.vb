@@ -41,6 +41,16 @@ Public Class KeHoachCreditClassTests
         PlanTests.DeleteTermPlan(namHoc)
     End Sub
 
+    ' A credit class of the plan p (theory, weeks 1-2, no lecturer or room, no sessions); returns its id.
+    Private Shared Function NewCreditClass(p As Integer(), name As String) As Integer
+        Dim idMonTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, ID_co_so_dao_tao) VALUES (" & p(2) & ", " & p(0) & ", 0)")
+        Return NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, ID_kh_mon, ID_cb, ID_phong, isThuc_hanh, STT_lop, Tu_tuan, Den_tuan) VALUES (" & idMonTc & ", N'" & name & "', N'" & p(1) & "', " & p(3) & ", N'', 0, 0, 1, 1, 2)")
+    End Function
+
+    Private Shared Function Sessions(idLopTc As Integer) As List(Of String)
+        Return Connect.SelectTable("SELECT So_tiet, Tu_tuan, Den_tuan, ID_cb, ID_phong FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & idLopTc & " ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToList()
+    End Function
+
     ' The screen opened on the term plan of namHoc with the registration period ky chosen.
     Private Shared Function Open(namHoc As String, ky As Integer, seen As List(Of String)) As frmKeHoachMonChiTietList_New
         Dim frm = PlanTests.OpenTermPlan(namHoc, seen)
@@ -118,6 +128,37 @@ Public Class KeHoachCreditClassTests
             Assert.Equal({"TC3-M|" & p(1) & "|1|2|"}, Classes(p(0)))
         Finally
             DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
+    ' The sessions of the chosen plans' credit classes: added to fill the plan's weeks, made anew with the plan's
+    ' lecturer and room; and the classes given the plan's lecturer and room.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_MakesTheChosenCreditClassesSessions_AndGivesThemThePlansLecturerAndRoom()
+        Const namHoc As String = "2082-2083"
+        Dim p = NewPlan(namHoc, "TC4")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TC4-P', 60)")
+        Connect.Execute("UPDATE PLAN_KeHoachMon SET ID_cb = N'TC4-CB', ID_phong_hoc = " & idPhong & " WHERE ID_kh_mon = " & p(3))
+        Dim tc = NewCreditClass(p, "TC4-LHP")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+                frm.barTaoSuKienChoLopChiDinh.PerformClick()
+                Assert.Equal({"3|1|2||"}, Sessions(tc))
+                frm.barTaoSuKienChoLopChiDinh.PerformClick()
+                Assert.Equal({"3|1|2||"}, Sessions(tc))
+                frm.barTaoSuKienMoiChoLopChiDinh.PerformClick()
+                Assert.Equal({"3|1|2|TC4-CB|" & idPhong}, Sessions(tc))
+                Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'', ID_phong = 0 WHERE ID_lop_tc = " & tc)
+                frm.barCapNhatPhongHocGiaoVienLopTcTheoKeHoachMon.PerformClick()
+            End Using
+            Assert.Equal(14, seen.Count)
+            Assert.Equal({"3|1|2|TC4-CB|" & idPhong}, Sessions(tc))
+            Assert.Equal("TC4-CB|" & idPhong, String.Join("|", Connect.SelectTable("SELECT ID_cb, ID_phong FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc).Rows(0).ItemArray))
+        Finally
+            DeletePlan(namHoc, p)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
         End Try
     End Sub
 
