@@ -132,7 +132,8 @@ Public Class KeHoachCreditClassTests
     End Sub
 
     ' The sessions of the chosen plans' credit classes: added to fill the plan's weeks, made anew with the plan's
-    ' lecturer and room; and the classes given the plan's lecturer and room.
+    ' lecturer and room; and the classes given the plan's lecturer and room, and their weeks and periods a week from
+    ' their sessions.
     <Fact>
     Public Sub KeHoachMonChiTiet_MakesTheChosenCreditClassesSessions_AndGivesThemThePlansLecturerAndRoom()
         Const namHoc As String = "2082-2083"
@@ -152,10 +153,57 @@ Public Class KeHoachCreditClassTests
                 Assert.Equal({"3|1|2|TC4-CB|" & idPhong}, Sessions(tc))
                 Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'', ID_phong = 0 WHERE ID_lop_tc = " & tc)
                 frm.barCapNhatPhongHocGiaoVienLopTcTheoKeHoachMon.PerformClick()
+                frm.btnChuanHoaMonTinChi.PerformClick()
             End Using
             Assert.Equal(14, seen.Count)
+            Assert.Equal("1|2|3", String.Join("|", Connect.SelectTable("SELECT Tu_tuan, Den_tuan, So_tiet_tuan FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc).Rows(0).ItemArray))
             Assert.Equal({"3|1|2|TC4-CB|" & idPhong}, Sessions(tc))
             Assert.Equal("TC4-CB|" & idPhong, String.Join("|", Connect.SelectTable("SELECT ID_cb, ID_phong FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc).Rows(0).ItemArray))
+        Finally
+            DeletePlan(namHoc, p)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+        End Try
+    End Sub
+
+    ' The focused plan's credit classes moved to another subject the class plans (chosen in the picker).
+    <Fact>
+    Public Sub KeHoachMonChiTiet_MovesAPlansCreditClassesToAnotherOfTheClassesSubjects()
+        Const namHoc As String = "2080-2081"
+        Dim p = NewPlan(namHoc, "TC5")
+        Dim idMon2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TC5-M2', N'Môn TC5 hai', 3)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, So_hoc_trinh, So_lop_LT, So_top) VALUES (" & p(1) & ", " & idMon2 & ", 1, N'" & namHoc & "', 45, 3, 1, 0)")
+        Dim tc = NewCreditClass(p, "TC5-LHP")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = p(3))
+                frm.btnChuyenLopTinChiSangMonKhac.PerformClick()
+            End Using
+            Assert.Equal({"Chọn lớp: ", "Thông báo: Thành công"}, seen.Skip(1))
+            Assert.Equal(idMon2 & "|" & p(0) & "|" & p(1), String.Join("|", Connect.SelectTable("SELECT m.ID_mon, m.Ky_dang_ky, l.ID_lops FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE l.ID_lop_tc = " & tc).Rows(0).ItemArray))
+        Finally
+            DeletePlan(namHoc, p)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon2)
+        End Try
+    End Sub
+
+    ' Plans without a room take their class's room.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_GivesThePlansWithoutARoomTheirClassesRoom()
+        Const namHoc As String = "2078-2079"
+        Dim p = NewPlan(namHoc, "TC7")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TC7-P', 60)")
+        Connect.Execute("UPDATE STU_Lop SET ID_phong = " & idPhong & " WHERE ID_lop = " & p(1))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+                frm.btnTuDongLayPhong.PerformClick()
+            End Using
+            Assert.Equal("Thông báo: Thành công", seen.Last)
+            Assert.Equal(idPhong, CInt(Connect.ExecuteScalar("SELECT ID_phong_hoc FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & p(3))))
         Finally
             DeletePlan(namHoc, p)
             Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
