@@ -10,19 +10,21 @@ Public Class KeHoachCreditClassTests
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
-    ' A term plan of namHoc (two weeks) with a registration period over them and one class planning one subject of
-    ' 30 theory periods, 3 a week in both weeks; credit classes are named <subject symbol>_<number>.
-    ' Returns {period, class, subject, plan, week 1, week 2, curriculum, rules...}.
+    ' A term plan of namHoc (two weeks) with a registration period over them and one class (of a campus, level and
+    ' specialisation) planning one subject of 30 theory periods, 3 a week in both weeks; credit classes are named
+    ' <subject symbol>_<number>. Returns {period, class, subject, plan, week 1, week 2, curriculum, campus, level,
+    ' specialisation, rules...}.
     Private Shared Function NewPlan(namHoc As String, code As String) As Integer()
         Dim plan = PlanTests.NewTermPlan(namHoc)
         Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, 1, 2, '2090-09-04', '2090-09-17')")
         Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (Khoa_hoc) VALUES (90)")
-        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, Khoa_hoc, So_sv, Ra_truong) VALUES (N'" & code & "-LOP', " & idDt & ", 90, 40, 0)")
+        Dim cat = {NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'" & code & "', N'Cơ sở " & code & "')"), NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ " & code & "')"), NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN " & code & "')")}
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, Khoa_hoc, So_sv, Ra_truong, ID_co_so_dt, ID_he, ID_chuyen_nganh) VALUES (N'" & code & "-LOP', " & idDt & ", 90, 40, 0, " & String.Join(", ", cat) & ")")
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & code & "-M', N'Môn " & code & "')")
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, So_hoc_trinh, So_lop_LT, So_top) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 2, 1, 0)")
         Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & idKhMon & ", " & plan(1) & ", 3), (" & idKhMon & ", " & plan(2) & ", 3)")
         Dim rules = {NewId("INSERT INTO PLAN_QuyDinhTenLopTinChi_TC (STT, Thanh_phan) VALUES (1, N'Ky_hieu')"), NewId("INSERT INTO PLAN_QuyDinhTenLopTinChi_TC (STT, Ten_thanh_phan, Thanh_phan) VALUES (2, N'_', N'')"), NewId("INSERT INTO PLAN_QuyDinhTenLopTinChi_TC (STT, Thanh_phan) VALUES (3, N'So_tt')")}
-        Return {ky, idLop, idMon, idKhMon, plan(1), plan(2), idDt}.Concat(rules).ToArray()
+        Return {ky, idLop, idMon, idKhMon, plan(1), plan(2), idDt}.Concat(cat).Concat(rules).ToArray()
     End Function
 
     Private Shared Sub DeletePlan(namHoc As String, p As Integer())
@@ -32,12 +34,16 @@ Public Class KeHoachCreditClassTests
         Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc IN (" & tc & ")")
         Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & p(0))
         Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & p(0))
-        Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & p(3))
+        Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_lop = " & p(1) & ")")
         Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & p(1))
         Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & p(2))
         Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & p(1))
+        Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & p(6))
         Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & p(6))
-        Connect.Execute("DELETE FROM PLAN_QuyDinhTenLopTinChi_TC WHERE ID IN (" & String.Join(",", p.Skip(7)) & ")")
+        Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & p(7))
+        Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & p(8))
+        Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & p(9))
+        Connect.Execute("DELETE FROM PLAN_QuyDinhTenLopTinChi_TC WHERE ID IN (" & String.Join(",", p.Skip(10)) & ")")
         PlanTests.DeleteTermPlan(namHoc)
     End Sub
 
@@ -51,6 +57,16 @@ Public Class KeHoachCreditClassTests
         Return Connect.SelectTable("SELECT So_tiet, Tu_tuan, Den_tuan, ID_cb, ID_phong FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & idLopTc & " ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToList()
     End Function
 
+    ' Types the path into a save dialog and presses Save; False for other forms.
+    Private Shared Function SaveAs(f As Form, file As String) As Boolean
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+        Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then Return False
+        box.Text = file
+        all.OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = "Save").PerformClick()
+        Return True
+    End Function
+
     ' The screen opened on the term plan of namHoc with the registration period ky chosen.
     Private Shared Function Open(namHoc As String, ky As Integer, seen As List(Of String)) As frmKeHoachMonChiTietList_New
         Dim frm = PlanTests.OpenTermPlan(namHoc, seen)
@@ -58,14 +74,18 @@ Public Class KeHoachCreditClassTests
         Return frm
     End Function
 
-    ' Answers the option dialog (Duyệt), the pickers (every plan, the first credit class), the questions (Yes) and the
-    ' notices (OK).
-    Private Shared Function Answer(seen As List(Of String)) As Timer
+    ' Answers first through more (when it answers True), then the option dialog (Duyệt), the pickers (every plan or
+    ' class, the first credit class), the questions (Yes) and the notices (OK).
+    Private Shared Function Answer(seen As List(Of String), Optional more As Func(Of Form, Boolean) = Nothing) As Timer
         Return PlanTests.OnModal(seen, Sub(d)
+                                           If more IsNot Nothing AndAlso more(d) Then Return
                                            If TypeOf d Is lorlaVia_TuyChonTietKhiGenSuKien Then CType(d, lorlaVia_TuyChonTietKhiGenSuKien).btnDuyet.PerformClick() : Return
                                            If TypeOf d Is lorlaVia_LuaChonLopMonHanhChinh Then
                                                CType(d, lorlaVia_LuaChonLopMonHanhChinh).chkAll.Checked = True
                                                CType(d, lorlaVia_LuaChonLopMonHanhChinh).btnLuu.PerformClick()
+                                           ElseIf TypeOf d Is lorlaVia_LuaChonLopHanhChinh Then
+                                               CType(d, lorlaVia_LuaChonLopHanhChinh).chkAll.Checked = True
+                                               CType(d, lorlaVia_LuaChonLopHanhChinh).btnLuu.PerformClick()
                                            ElseIf TypeOf d Is lorlaVia_LuaChonLopTinChi Then
                                                CType(d, lorlaVia_LuaChonLopTinChi).grvDanhSach.SetRowCellValue(0, "Chon", True)
                                                CType(d, lorlaVia_LuaChonLopTinChi).btnLuu.PerformClick()
@@ -88,7 +108,7 @@ Public Class KeHoachCreditClassTests
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
-            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
                 Dim view = frm.grvDanhSach
                 view.FocusedColumn = view.Columns("Ten_mon")
                 view.FocusedRowHandle = 0
@@ -117,7 +137,7 @@ Public Class KeHoachCreditClassTests
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
-            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
                 frm.barTaoLopTcChiDinh.PerformClick()
                 Assert.Equal({"TC3-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
                 frm.barXoaTatCaLopTcTheoLopChiDinh.PerformClick()
@@ -144,7 +164,7 @@ Public Class KeHoachCreditClassTests
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
-            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
                 frm.barTaoSuKienChoLopChiDinh.PerformClick()
                 Assert.Equal({"3|1|2||"}, Sessions(tc))
                 frm.barTaoSuKienChoLopChiDinh.PerformClick()
@@ -176,7 +196,7 @@ Public Class KeHoachCreditClassTests
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
-            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
                 Dim view = frm.grvDanhSach
                 view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = p(3))
                 frm.btnChuyenLopTinChiSangMonKhac.PerformClick()
@@ -199,7 +219,7 @@ Public Class KeHoachCreditClassTests
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
-            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
                 frm.btnTuDongLayPhong.PerformClick()
             End Using
             Assert.Equal("Thông báo: Thành công", seen.Last)
@@ -207,6 +227,71 @@ Public Class KeHoachCreditClassTests
         Finally
             DeletePlan(namHoc, p)
             Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+        End Try
+    End Sub
+
+    ' The chosen classes' plans, credit classes and sessions shifted by the weeks between the period's first week and the
+    ' new first week.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ShiftsTheChosenClassesWeeks()
+        Const namHoc As String = "2076-2077"
+        Dim p = NewPlan(namHoc, "TC8")
+        Dim week3 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) SELECT ID_kh, 3, '2090-09-18', '2090-09-24' FROM PLAN_KeHoachNam WHERE Nam_hoc = N'" & namHoc & "'")
+        Dim tc = NewCreditClass(p, "TC8-LHP")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & tc & ", -1, -1, 3, 1, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen, Function(d)
+                                                                             If Not TypeOf d Is lorlaVia_DichChuyenTuan Then Return False
+                                                                             CType(d, lorlaVia_DichChuyenTuan).Tu_tuan_new.Value = 2
+                                                                             CType(d, lorlaVia_DichChuyenTuan).btnChuyen.PerformClick()
+                                                                             Return True
+                                                                         End Function)
+                frm.btnDichChuyenTuanChoDot.PerformClick()
+            End Using
+            Assert.StartsWith("Thông báo: Thành công", seen.Last)
+            Assert.Equal({p(5), week3}, Connect.SelectTable("SELECT ID_kh_tuan FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & p(3) & " ORDER BY ID_kh_tuan").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+            Assert.Equal("2|3", String.Join("|", Connect.SelectTable("SELECT Tu_tuan, Den_tuan FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc).Rows(0).ItemArray))
+            Assert.Equal("2|3", String.Join("|", Connect.SelectTable("SELECT Tu_tuan, Den_tuan FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc).Rows(0).ItemArray))
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
+    ' A subject code replaced by another (typed in) in the chosen classes' curricula, plans and credit classes, with the
+    ' outcome of each class exported.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ReplacesASubjectInTheChosenClassesCurriculaPlansAndCreditClasses()
+        Const namHoc As String = "2074-2075"
+        Dim p = NewPlan(namHoc, "TC6")
+        Dim idMonMoi = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TC6-N', N'Môn TC6 mới', 2)")
+        Dim idCt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu) VALUES (" & p(6) & ", " & p(2) & ", 1)")
+        Dim tc = NewCreditClass(p, "TC6-LHP")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "TC6-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen, Function(d)
+                                                                             If d.Text = "Nhập mã môn" Then
+                                                                                 d.Controls.OfType(Of TextBox)().First().Text = If(seen.Last.Contains("cũ"), "TC6-M", "TC6-N")
+                                                                                 d.AcceptButton.PerformClick()
+                                                                                 Return True
+                                                                             End If
+                                                                             Return SaveAs(d, file)
+                                                                         End Function)
+                frm.btnChuyenMonHocCacLopHanhChinh.PerformClick()
+            End Using
+            Assert.Equal(idMonMoi, CInt(Connect.ExecuteScalar("SELECT ID_mon FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & p(3))))
+            Assert.Equal(idMonMoi, CInt(Connect.ExecuteScalar("SELECT ID_mon FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt_mon = " & idCt)))
+            Assert.Equal(idMonMoi, CInt(Connect.ExecuteScalar("SELECT m.ID_mon FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE l.ID_lop_tc = " & tc)))
+            Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Assert.Contains(pkg.Workbook.Worksheets(1).Cells.Select(Function(c) c.Text), Function(t) t = "Thành công")
+            End Using
+        Finally
+            IO.File.Delete(file)
+            DeletePlan(namHoc, p)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMonMoi)
         End Try
     End Sub
 
@@ -219,7 +304,7 @@ Public Class KeHoachCreditClassTests
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
-            Using frm = Open(namHoc, p(0), seen), answer = KeHoachCreditClassTests.Answer(seen)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
                 frm.barTaoLopTcToanBo.PerformClick()
                 Assert.Equal({"TC1-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
                 frm.barXoaTatCaLopTc.PerformClick()
