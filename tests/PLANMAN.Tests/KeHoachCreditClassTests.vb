@@ -23,7 +23,7 @@ Public Class KeHoachCreditClassTests
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & code & "-M', N'Môn " & code & "')")
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, So_hoc_trinh, So_lop_LT, So_top) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 2, 1, 0)")
         Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & idKhMon & ", " & plan(1) & ", 3), (" & idKhMon & ", " & plan(2) & ", 3)")
-        Dim rules = {NewId("INSERT INTO PLAN_QuyDinhTenLopTinChi_TC (STT, Thanh_phan) VALUES (1, N'Ky_hieu')"), NewId("INSERT INTO PLAN_QuyDinhTenLopTinChi_TC (STT, Ten_thanh_phan, Thanh_phan) VALUES (2, N'_', N'')"), NewId("INSERT INTO PLAN_QuyDinhTenLopTinChi_TC (STT, Thanh_phan) VALUES (3, N'So_tt')")}
+        Dim rules = {"1, N'Ky_hieu', N'Ký hiệu'", "2, N'Gach_duoi', N'_'", "3, N'So_tt', N'Số thứ tự lớp'"}.Select(Function(v) NewId("INSERT INTO PLAN_QuyDinhTenLopTinChi_TC (STT, Thanh_phan, Ten_thanh_phan) VALUES (" & v & ")")).ToArray()
         Return {ky, idLop, idMon, idKhMon, plan(1), plan(2), idDt}.Concat(cat).Concat(rules).ToArray()
     End Function
 
@@ -66,6 +66,13 @@ Public Class KeHoachCreditClassTests
         all.OfType(Of Button)().First(Function(x) x.Text.Replace("&", "") = "Save").PerformClick()
         Return True
     End Function
+
+    ' Drops the catalogue's component thanhPhan onto the rule list of a naming dialog and saves the rules.
+    Private Shared Sub AddRule(list As DevExpress.XtraGrid.GridControl, catalogue As DevExpress.XtraGrid.GridControl, save As DevExpress.XtraEditors.SimpleButton, thanhPhan As String)
+        Dim row = CType(catalogue.DataSource, DataTable).Select("Thanh_phan = '" & thanhPhan & "'")(0)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {New DragEventArgs(New DataObject(row), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+        save.PerformClick()
+    End Sub
 
     ' The screen opened on the term plan of namHoc with the registration period ky chosen.
     Private Shared Function Open(namHoc As String, ky As Integer, seen As List(Of String)) As frmKeHoachMonChiTietList_New
@@ -292,6 +299,42 @@ Public Class KeHoachCreditClassTests
             IO.File.Delete(file)
             DeletePlan(namHoc, p)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMonMoi)
+        End Try
+    End Sub
+
+    ' The rules set in the naming dialogs (a component dropped onto the rule list, saved) name the credit classes made
+    ' next and their subjects' symbol.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_NamesTheCreditClassesByTheRulesSetInItsDialogs()
+        Const namHoc As String = "2072-2073"
+        Dim p = NewPlan(namHoc, "TC9")
+        Dim last = CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM PLAN_QuyDinhKyHieuLopTinChi_TC"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen, Function(d)
+                                                                             If TypeOf d Is lorlaVia_QuyDinhTenLopTinChi Then
+                                                                                 Dim q = CType(d, lorlaVia_QuyDinhTenLopTinChi)
+                                                                                 AddRule(q.grcDanhSach, q.grcDanhMuc, q.btnLuu, "Ten_lop")
+                                                                             ElseIf TypeOf d Is lorlaVia_QuyDinhKyHieuLopTinChi Then
+                                                                                 Dim q = CType(d, lorlaVia_QuyDinhKyHieuLopTinChi)
+                                                                                 AddRule(q.grcDanhSach, q.grcDanhMuc, q.btnLuu, "Ky_hieu")
+                                                                             Else
+                                                                                 Return False
+                                                                             End If
+                                                                             Return True
+                                                                         End Function)
+                frm.btnThietLapQuyTacDatTenLopTinChi.PerformClick()
+                frm.btnThietLapQuyTacDatTenKyHieuLopTinChi.PerformClick()
+                frm.barTaoLopTcToanBo.PerformClick()
+            End Using
+            Assert.Equal(8, seen.Count)
+            Assert.Equal({"TC9-LOPTC9-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
+            Assert.Equal("TC9-M", Connect.ExecuteScalar("SELECT Ky_hieu_lop_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & p(0)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_QuyDinhTenLopTinChi_TC WHERE Thanh_phan = N'Ten_lop'")
+            Connect.Execute("DELETE FROM PLAN_QuyDinhKyHieuLopTinChi_TC WHERE ID > " & last)
+            DeletePlan(namHoc, p)
         End Try
     End Sub
 
