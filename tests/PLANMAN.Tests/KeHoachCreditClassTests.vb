@@ -74,6 +74,14 @@ Public Class KeHoachCreditClassTests
         save.PerformClick()
     End Sub
 
+    ' The back colour the grid paints on the row of plan idKhMon.
+    Private Shared Function RowColour(view As DevExpress.XtraGrid.Views.Grid.GridView, idKhMon As Integer) As Color
+        Dim h = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = idKhMon)
+        Dim ap As New DevExpress.Utils.AppearanceObject()
+        view.GetType().GetMethod("OnRowStyle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(view, {New DevExpress.XtraGrid.Views.Grid.RowStyleEventArgs(h, ap)})
+        Return ap.BackColor
+    End Function
+
     ' The screen opened on the term plan of namHoc with the registration period ky chosen.
     Private Shared Function Open(namHoc As String, ky As Integer, seen As List(Of String)) As frmKeHoachMonChiTietList_New
         Dim frm = PlanTests.OpenTermPlan(namHoc, seen)
@@ -205,7 +213,7 @@ Public Class KeHoachCreditClassTests
             Dim seen As New List(Of String)
             Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
                 Dim view = frm.grvDanhSach
-                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = p(3))
+                view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = p(3))
                 frm.btnChuyenLopTinChiSangMonKhac.PerformClick()
             End Using
             Assert.Equal({"Chọn lớp: ", "Thông báo: Thành công"}, seen.Skip(1))
@@ -335,6 +343,39 @@ Public Class KeHoachCreditClassTests
             Connect.Execute("DELETE FROM PLAN_QuyDinhTenLopTinChi_TC WHERE Thanh_phan = N'Ten_lop'")
             Connect.Execute("DELETE FROM PLAN_QuyDinhKyHieuLopTinChi_TC WHERE ID > " & last)
             DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
+    ' The plans coloured: those with credit classes, those whose subject has marks in the class, the merged ones; and
+    ' the colours cleared.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ColoursThePlansWithCreditClassesMarksOrMerges_AndClearsTheColours()
+        Const namHoc As String = "2070-2071"
+        Dim p = NewPlan(namHoc, "TC10")
+        Dim idMon2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC10-M2', N'Môn TC10 hai')")
+        Dim idGhep = NewId("INSERT INTO Plan_LopGhep (Ten_lop_ghep, ID_lops) VALUES (N'TC10-GHEP', N'" & p(1) & "')")
+        Dim km2 = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, So_hoc_trinh, So_lop_LT, So_top, ID_lop_ghep) VALUES (" & p(1) & ", " & idMon2 & ", 1, N'" & namHoc & "', 30, 2, 1, 0, " & idGhep & ")")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'TC10-SV', " & p(1) & ", 0)")
+        Connect.Execute("INSERT INTO MARK_Diem_TC (ID_sv, ID_mon, ID_dt) VALUES (N'TC10-SV', " & idMon2 & ", " & p(6) & ")")
+        NewCreditClass(p, "TC10-LHP")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
+                Dim colours = Function() {RowColour(frm.grvDanhSach, p(3)), RowColour(frm.grvDanhSach, km2)}
+                For Each x In {Tuple.Create(frm.barBoiMauMonDaTaoLopTinChi, Color.SkyBlue, Color.Empty), Tuple.Create(frm.barBoiMauCacMonDaCoDiem, Color.Empty, Color.SkyBlue), Tuple.Create(frm.barBoiMauCacLopGhep, Color.Empty, Color.SkyBlue)}
+                    x.Item1.PerformClick()
+                    Assert.Equal({x.Item2, x.Item3}, colours())
+                    frm.barXoaBoiMau.PerformClick()
+                    Assert.Equal({Color.Empty, Color.Empty}, colours())
+                Next
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM MARK_Diem_TC WHERE ID_sv = N'TC10-SV'")
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'TC10-SV'")
+            DeletePlan(namHoc, p)
+            Connect.Execute("DELETE FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon2)
         End Try
     End Sub
 
