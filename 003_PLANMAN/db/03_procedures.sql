@@ -340,7 +340,7 @@ GO
 CREATE PROCEDURE dbo.PLAN_PhongHoc_LoadALL
 AS
 BEGIN
-    SELECT a.*, cs.Ten_co_so, n.Ten_nha, t.Ten_tang, lp.Ten_loai_phong
+    SELECT a.*, a.ID_phong AS ID_phong_hoc, cs.Ten_co_so, n.Ten_nha, t.Ten_tang, lp.Ten_loai_phong
     FROM dbo.dmPhongHoc a
     LEFT JOIN dbo.dmCoSoDaoTao cs ON cs.ID_co_so = a.ID_co_so
     LEFT JOIN dbo.dmToaNha n ON n.ID_nha = a.ID_nha

@@ -82,6 +82,19 @@ Public Class KeHoachCreditClassTests
         Return ap.BackColor
     End Function
 
+    ' Drops row onto the field cell of plan idKhMon in the plan grid, as the mouse does.
+    Private Shared Sub DropOn(frm As frmKeHoachMonChiTietList_New, row As DataRow, idKhMon As Integer, field As String)
+        Dim view = frm.grvDanhSach
+        Dim h = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = idKhMon)
+        view.FocusedRowHandle = h
+        view.ExpandAllGroups()
+        Dim dgv = frm.grcDanhSach.Controls.OfType(Of DataGridView)().First()
+        Dim col = dgv.Columns.Cast(Of DataGridViewColumn)().First(Function(c) CType(c.Tag, DevExpress.XtraGrid.Columns.GridColumn).FieldName = field).Index
+        Dim pt = Enumerable.Range(0, dgv.RowCount).Select(Function(i) dgv.GetCellDisplayRectangle(col, i, False)).Select(Function(r) dgv.PointToScreen(New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))).
+            First(Function(x) view.CalcHitInfo(frm.grcDanhSach.PointToClient(x)).RowHandle = h)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach, {New DragEventArgs(New DataObject(row), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+    End Sub
+
     ' The screen opened on the term plan of namHoc with the registration period ky chosen.
     Private Shared Function Open(namHoc As String, ky As Integer, seen As List(Of String)) As frmKeHoachMonChiTietList_New
         Dim frm = PlanTests.OpenTermPlan(namHoc, seen)
@@ -376,6 +389,34 @@ Public Class KeHoachCreditClassTests
             DeletePlan(namHoc, p)
             Connect.Execute("DELETE FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon2)
+        End Try
+    End Sub
+
+    ' A room and a lecturer dropped from their lists onto a plan: the plan keeps them and, when asked, its credit class
+    ' and sessions take them too.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_GivesAPlanTheRoomAndLecturerDroppedOnIt_AndItsCreditClassSessions()
+        Const namHoc As String = "2068-2069"
+        Dim p = NewPlan(namHoc, "TC11")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TC11-P', 60)")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TC11-CB', N'TC11-CB', N'Giảng viên TC11', 1)")
+        Dim tc = NewCreditClass(p, "TC11-LHP")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & tc & ", -1, -1, 3, 1, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
+                DropOn(frm, CType(frm.grcPhongHoc.DataSource, DataTable).Select("ID_phong = " & idPhong)(0), p(3), "So_phong")
+                DropOn(frm, CType(frm.grcGiaoVien.DataSource, DataTable).Select("ID_cb = 'TC11-CB'")(0), p(3), "Ma_cb")
+            End Using
+            Assert.Equal({"Xác nhận: ", "Xác nhận: "}, seen.Skip(1))
+            Assert.Equal("TC11-CB|" & idPhong, String.Join("|", Connect.SelectTable("SELECT ID_cb, ID_phong_hoc FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & p(3)).Rows(0).ItemArray))
+            Assert.Equal({"3|1|2|TC11-CB|" & idPhong}, Sessions(tc))
+            Assert.Equal("TC11-CB|" & idPhong, String.Join("|", Connect.SelectTable("SELECT ID_cb, ID_phong FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc).Rows(0).ItemArray))
+        Finally
+            DeletePlan(namHoc, p)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'TC11-CB'")
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
         End Try
     End Sub
 

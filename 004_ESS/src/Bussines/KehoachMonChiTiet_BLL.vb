@@ -30,7 +30,7 @@ Namespace ESS.Bussines
         Private Const SelectMon As String =
             "SELECT km.ID_kh_mon, ISNULL(lg.ID_kh_mons, '') AS ID_kh_mons, km.ID_lop, ISNULL(lg.ID_lops, '') AS ID_lops, l.Ten_lop, km.ID_mon, m.Ky_hieu, m.Ten_mon, km.STT_mon, " &
             "km.So_hoc_trinh, km.Ly_thuyet, km.Thuc_hanh, km.Bai_tap, km.Bai_tap_lon, km.Thuc_tap, km.So_top, km.So_lop_lt AS So_lop_LT, km.Tong_so_tiet, km.Hoc_ky, km.Nam_hoc, " &
-            "ISNULL(km.ID_cb, '') AS ID_cb, gv.Ma_cb, gv.Ho_ten, km.ID_cb2, km.ID_cb3, ISNULL(km.ID_phong_hoc, 0) AS ID_phong_hoc, ph.So_phong, km.ID_lop_ghep, ISNULL(lg.Ten_lop_ghep, '') AS Ten_lop_ghep, l.ID_he, h.Ten_he, l.Khoa_hoc, l.Nien_khoa, l.ID_khoa, l.ID_chuyen_nganh, cn.Chuyen_nganh, " &
+            "ISNULL(km.ID_cb, '') AS ID_cb, gv.Ma_cb, gv.Ho_ten, km.ID_cb2, km.ID_cb3, ISNULL(km.ID_phong_hoc, 0) AS ID_phong_hoc, ph.So_phong, ISNULL(km.ID_lop_ghep, 0) AS ID_lop_ghep, ISNULL(lg.Ten_lop_ghep, '') AS Ten_lop_ghep, l.ID_he, h.Ten_he, l.Khoa_hoc, l.Nien_khoa, l.ID_khoa, l.ID_chuyen_nganh, cn.Chuyen_nganh, " &
             "m.ID_bm AS ID_bo_mon, bm.Bo_mon, l.ID_dt, ISNULL(l.ID_co_so_dt, 0) AS ID_co_so, l.So_sv AS Si_so, CAST(0 AS BIT) AS Chon, cn.ID_nganh, bm.ID_khoa AS ID_khoa_mon, " &
             "ct.Tu_chon, ct.Tu_hoc, ct.Thao_luan, ct.Thi_nghiem, ct.Tich_hop, ct.Kiem_tra, " &
             "CAST(CASE WHEN EXISTS (SELECT 1 FROM PLAN_LopTinChi_TC t WHERE t.ID_kh_mon = km.ID_kh_mon) THEN 1 ELSE 0 END AS BIT) AS isCheckGen " &
