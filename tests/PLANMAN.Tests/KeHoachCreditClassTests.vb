@@ -420,6 +420,67 @@ Public Class KeHoachCreditClassTests
         End Try
     End Sub
 
+    ' The week cells show the class's year-plan symbols while that choice is on; turning it off is kept in the
+    ' system settings and the cells show the plan alone.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ShowsTheClassesYearPlanSymbolsInTheWeekCells_UntilTurnedOff()
+        Const namHoc As String = "2066-2067"
+        Const setting As String = " dmThamSoHeThong WHERE ID_tham_so = 'isChoPhepHienThiKeHoachLop' AND ID_ph = 13"
+        Dim p = NewPlan(namHoc, "TC12")
+        Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & p(3) & " AND ID_kh_tuan = " & p(5))
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'TH', N'Thi học kỳ')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & p(1) & ", " & p(5) & ", " & idKyHieu & ")")
+        Dim old = CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM" & setting))
+        Connect.Execute("UPDATE" & setting.Replace(" WHERE", " SET Gia_tri = N'1' WHERE"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = Open(namHoc, p(0), New List(Of String)), modals = Answer(New List(Of String))
+                Assert.Equal({"3", "TH"}, {p(4), p(5)}.Select(Function(w) Convert.ToString(frm.grvDanhSach.GetRowCellValue(0, "T." & w))))
+                frm.tsHienThiKeHoachLop.Checked = False
+                Assert.Equal({"3", ""}, {p(4), p(5)}.Select(Function(w) Convert.ToString(frm.grvDanhSach.GetRowCellValue(0, "T." & w))))
+            End Using
+            Assert.Equal("0", CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM" & setting)))
+        Finally
+            Connect.Execute("UPDATE" & setting.Replace(" WHERE", " SET Gia_tri = N'" & old & "' WHERE"))
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & p(1))
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
+    ' The plan grid grouped by subject or by class, reloaded with the plans added since it opened, and its lecturer
+    ' list narrowed to the focused subject's department.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_GroupsAndReloadsThePlans_AndNarrowsTheLecturersToTheSubjectsDepartment()
+        Const namHoc As String = "2064-2065"
+        Dim p = NewPlan(namHoc, "TC13")
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn TC13')")
+        Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & idBm & " WHERE ID_mon = " & p(2))
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active, ID_bm) VALUES (N'TC13-CB1', N'TC13-CB1', N'Giảng viên bộ môn', 1, " & idBm & "), (N'TC13-CB2', N'TC13-CB2', N'Giảng viên khác', 1, NULL)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = Open(namHoc, p(0), New List(Of String)), modals = Answer(New List(Of String))
+                Dim view = frm.grvDanhSach
+                frm.btnGroupTheoMon.PerformClick()
+                Assert.Equal({"Ky_hieu"}, view.GroupedColumns.Select(Function(c) c.FieldName))
+                frm.btnGroupTheoLop.PerformClick()
+                Assert.Equal({"Ten_lop"}, view.GroupedColumns.Select(Function(c) c.FieldName))
+                Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & p(1) & ", " & p(2) & ", 1, N'" & namHoc & "', 15)")
+                frm.btnTaiLaiDuLieu.PerformClick()
+                Assert.Equal(2, view.DataRowCount)
+                frm.tb_GiaoVien_LopTC.SelectedPage = frm.tbGiaoVien
+                view.FocusedColumn = view.Columns("Ten_mon")
+                view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = p(3))
+                frm.chkGiaoVien.Checked = True
+                Assert.Equal({"TC13-CB1"}, CType(frm.grcGiaoVien.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ID_cb"))).Where(Function(x) x.StartsWith("TC13")))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb LIKE N'TC13-CB%'")
+            DeletePlan(namHoc, p)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+        End Try
+    End Sub
+
     ' Every plan of the term without a credit class gets one, named by the naming rule, scoped to its class, with its
     ' weekly sessions over the plan's weeks; deleting all the period's credit classes takes them away again.
     <Fact>
