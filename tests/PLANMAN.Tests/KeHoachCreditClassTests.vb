@@ -131,7 +131,7 @@ Public Class KeHoachCreditClassTests
     ' deleted from the tab.
     <Fact>
     Public Sub KeHoachMonChiTiet_CreatesTheFocusedPlansCreditClass_AndDeletesItFromTheTab()
-        Const namHoc As String = "2086-2087"
+        Const namHoc As String = "2162-2163"
         Dim p = NewPlan(namHoc, "TC2")
         Try
             Assert.True(Program.SignIn("admin"))
@@ -160,7 +160,7 @@ Public Class KeHoachCreditClassTests
     ' progress) without, and those ticked in the credit-class picker deleted.
     <Fact>
     Public Sub KeHoachMonChiTiet_CreatesTheChosenPlansCreditClasses_AndDeletesTheChosenOnes()
-        Const namHoc As String = "2084-2085"
+        Const namHoc As String = "2164-2165"
         Dim p = NewPlan(namHoc, "TC3")
         Try
             Assert.True(Program.SignIn("admin"))
@@ -184,7 +184,7 @@ Public Class KeHoachCreditClassTests
     ' their sessions.
     <Fact>
     Public Sub KeHoachMonChiTiet_MakesTheChosenCreditClassesSessions_AndGivesThemThePlansLecturerAndRoom()
-        Const namHoc As String = "2082-2083"
+        Const namHoc As String = "2166-2167"
         Dim p = NewPlan(namHoc, "TC4")
         Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TC4-P', 60)")
         Connect.Execute("UPDATE PLAN_KeHoachMon SET ID_cb = N'TC4-CB', ID_phong_hoc = " & idPhong & " WHERE ID_kh_mon = " & p(3))
@@ -216,7 +216,7 @@ Public Class KeHoachCreditClassTests
     ' The focused plan's credit classes moved to another subject the class plans (chosen in the picker).
     <Fact>
     Public Sub KeHoachMonChiTiet_MovesAPlansCreditClassesToAnotherOfTheClassesSubjects()
-        Const namHoc As String = "2080-2081"
+        Const namHoc As String = "2168-2169"
         Dim p = NewPlan(namHoc, "TC5")
         Dim idMon2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TC5-M2', N'Môn TC5 hai', 3)")
         Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, So_hoc_trinh, So_lop_LT, So_top) VALUES (" & p(1) & ", " & idMon2 & ", 1, N'" & namHoc & "', 45, 3, 1, 0)")
@@ -240,7 +240,7 @@ Public Class KeHoachCreditClassTests
     ' Plans without a room take their class's room.
     <Fact>
     Public Sub KeHoachMonChiTiet_GivesThePlansWithoutARoomTheirClassesRoom()
-        Const namHoc As String = "2078-2079"
+        Const namHoc As String = "2170-2171"
         Dim p = NewPlan(namHoc, "TC7")
         Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TC7-P', 60)")
         Connect.Execute("UPDATE STU_Lop SET ID_phong = " & idPhong & " WHERE ID_lop = " & p(1))
@@ -262,7 +262,7 @@ Public Class KeHoachCreditClassTests
     ' new first week.
     <Fact>
     Public Sub KeHoachMonChiTiet_ShiftsTheChosenClassesWeeks()
-        Const namHoc As String = "2076-2077"
+        Const namHoc As String = "2172-2173"
         Dim p = NewPlan(namHoc, "TC8")
         Dim week3 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) SELECT ID_kh, 3, '2090-09-18', '2090-09-24' FROM PLAN_KeHoachNam WHERE Nam_hoc = N'" & namHoc & "'")
         Dim tc = NewCreditClass(p, "TC8-LHP")
@@ -291,7 +291,7 @@ Public Class KeHoachCreditClassTests
     ' outcome of each class exported.
     <Fact>
     Public Sub KeHoachMonChiTiet_ReplacesASubjectInTheChosenClassesCurriculaPlansAndCreditClasses()
-        Const namHoc As String = "2074-2075"
+        Const namHoc As String = "2174-2175"
         Dim p = NewPlan(namHoc, "TC6")
         Dim idMonMoi = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TC6-N', N'Môn TC6 mới', 2)")
         Dim idCt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu) VALUES (" & p(6) & ", " & p(2) & ", 1)")
@@ -327,7 +327,7 @@ Public Class KeHoachCreditClassTests
     ' next and their subjects' symbol.
     <Fact>
     Public Sub KeHoachMonChiTiet_NamesTheCreditClassesByTheRulesSetInItsDialogs()
-        Const namHoc As String = "2072-2073"
+        Const namHoc As String = "2176-2177"
         Dim p = NewPlan(namHoc, "TC9")
         Dim last = CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM PLAN_QuyDinhKyHieuLopTinChi_TC"))
         Try
@@ -363,7 +363,7 @@ Public Class KeHoachCreditClassTests
     ' the colours cleared.
     <Fact>
     Public Sub KeHoachMonChiTiet_ColoursThePlansWithCreditClassesMarksOrMerges_AndClearsTheColours()
-        Const namHoc As String = "2070-2071"
+        Const namHoc As String = "2178-2179"
         Dim p = NewPlan(namHoc, "TC10")
         Dim idMon2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC10-M2', N'Môn TC10 hai')")
         Dim idGhep = NewId("INSERT INTO Plan_LopGhep (Ten_lop_ghep, ID_lops) VALUES (N'TC10-GHEP', N'" & p(1) & "')")
@@ -396,7 +396,7 @@ Public Class KeHoachCreditClassTests
     ' and sessions take them too.
     <Fact>
     Public Sub KeHoachMonChiTiet_GivesAPlanTheRoomAndLecturerDroppedOnIt_AndItsCreditClassSessions()
-        Const namHoc As String = "2068-2069"
+        Const namHoc As String = "2180-2181"
         Dim p = NewPlan(namHoc, "TC11")
         Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TC11-P', 60)")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TC11-CB', N'TC11-CB', N'Giảng viên TC11', 1)")
@@ -424,7 +424,7 @@ Public Class KeHoachCreditClassTests
     ' system settings and the cells show the plan alone.
     <Fact>
     Public Sub KeHoachMonChiTiet_ShowsTheClassesYearPlanSymbolsInTheWeekCells_UntilTurnedOff()
-        Const namHoc As String = "2066-2067"
+        Const namHoc As String = "2182-2183"
         Const setting As String = " dmThamSoHeThong WHERE ID_tham_so = 'isChoPhepHienThiKeHoachLop' AND ID_ph = 13"
         Dim p = NewPlan(namHoc, "TC12")
         Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & p(3) & " AND ID_kh_tuan = " & p(5))
@@ -452,7 +452,7 @@ Public Class KeHoachCreditClassTests
     ' list narrowed to the focused subject's department.
     <Fact>
     Public Sub KeHoachMonChiTiet_GroupsAndReloadsThePlans_AndNarrowsTheLecturersToTheSubjectsDepartment()
-        Const namHoc As String = "2064-2065"
+        Const namHoc As String = "2184-2185"
         Dim p = NewPlan(namHoc, "TC13")
         Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn TC13')")
         Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & idBm & " WHERE ID_mon = " & p(2))
@@ -485,7 +485,7 @@ Public Class KeHoachCreditClassTests
     ' weekly sessions over the plan's weeks; deleting all the period's credit classes takes them away again.
     <Fact>
     Public Sub KeHoachMonChiTiet_CreatesTheCreditClassesOfEveryPlan_AndDeletesThemAll()
-        Const namHoc As String = "2090-2091"
+        Const namHoc As String = "2160-2161"
         Dim p = NewPlan(namHoc, "TC1")
         Try
             Assert.True(Program.SignIn("admin"))
