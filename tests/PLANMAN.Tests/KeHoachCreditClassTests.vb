@@ -448,8 +448,8 @@ Public Class KeHoachCreditClassTests
         End Try
     End Sub
 
-    ' The plan grid grouped by subject or by class, reloaded with the plans added since it opened, and its lecturer
-    ' list narrowed to the focused subject's department.
+    ' The plan grid's lecturer list narrowed to the focused subject's department; the grid grouped by subject or by
+    ' class, and reloaded with the plans added since it opened.
     <Fact>
     Public Sub KeHoachMonChiTiet_GroupsAndReloadsThePlans_AndNarrowsTheLecturersToTheSubjectsDepartment()
         Const namHoc As String = "2184-2185"
@@ -461,6 +461,11 @@ Public Class KeHoachCreditClassTests
             Assert.True(Program.SignIn("admin"))
             Using frm = Open(namHoc, p(0), New List(Of String)), modals = Answer(New List(Of String))
                 Dim view = frm.grvDanhSach
+                frm.tb_GiaoVien_LopTC.SelectedPage = frm.tbGiaoVien
+                view.FocusedColumn = view.Columns("Ten_mon")
+                view.FocusedRowHandle = 0
+                frm.chkGiaoVien.Checked = True
+                Assert.Equal({"TC13-CB1"}, CType(frm.grcGiaoVien.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ID_cb"))).Where(Function(x) x.StartsWith("TC13")))
                 frm.btnGroupTheoMon.PerformClick()
                 Assert.Equal({"Ky_hieu"}, view.GroupedColumns.Select(Function(c) c.FieldName))
                 frm.btnGroupTheoLop.PerformClick()
@@ -468,16 +473,40 @@ Public Class KeHoachCreditClassTests
                 Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & p(1) & ", " & p(2) & ", 1, N'" & namHoc & "', 15)")
                 frm.btnTaiLaiDuLieu.PerformClick()
                 Assert.Equal(2, view.DataRowCount)
-                frm.tb_GiaoVien_LopTC.SelectedPage = frm.tbGiaoVien
-                view.FocusedColumn = view.Columns("Ten_mon")
-                view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = p(3))
-                frm.chkGiaoVien.Checked = True
-                Assert.Equal({"TC13-CB1"}, CType(frm.grcGiaoVien.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ID_cb"))).Where(Function(x) x.StartsWith("TC13")))
             End Using
         Finally
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb LIKE N'TC13-CB%'")
             DeletePlan(namHoc, p)
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+        End Try
+    End Sub
+
+    ' The user's column settings: the screen's columns listed in the settings dialog, and a column switched off and
+    ' renamed there hidden and renamed in the grid.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_HidesAndRenamesTheColumnsSetInItsColumnSettings()
+        Const namHoc As String = "2186-2187"
+        Dim p = NewPlan(namHoc, "TC14")
+        Dim last = CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM PLAN_ThietLapThongTinKeHoachMonFieldName"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = Open(namHoc, p(0), New List(Of String)), modals = Answer(New List(Of String), Function(d)
+                                                                                                        If Not TypeOf d Is lorlaVia_ChuongTrinhDaoTaoFieldName Then Return False
+                                                                                                        Dim view = CType(d, lorlaVia_ChuongTrinhDaoTaoFieldName).grvDanhSach
+                                                                                                        Dim h = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "FieldName")) = "Ky_hieu")
+                                                                                                        view.SetRowCellValue(h, "isActive", False)
+                                                                                                        view.SetRowCellValue(Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "FieldName")) = "Ten_mon"), "Caption", "Học phần")
+                                                                                                        CType(d, lorlaVia_ChuongTrinhDaoTaoFieldName).btnLuu.PerformClick()
+                                                                                                        Return True
+                                                                                                    End Function)
+                frm.barThietLapCacTruongThongTinSuDung.PerformClick()
+                Assert.False(frm.grvDanhSach.Columns("Ky_hieu").Visible)
+                Assert.Equal("Học phần", frm.grvDanhSach.Columns("Ten_mon").Caption)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ThietLapThongTinKeHoachMonFieldName WHERE ID > " & last)
+            CacheConnect.ClearCacheContainKey("PLAN_ThietLapThongTinKeHoachMonFieldName")
+            DeletePlan(namHoc, p)
         End Try
     End Sub
 
