@@ -510,6 +510,42 @@ Public Class KeHoachCreditClassTests
         End Try
     End Sub
 
+    ' The plans' period components chosen in the component settings shown as columns (the others hidden); in the
+    ' total-periods mode (kept in the system settings) the total shown instead of the components.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ShowsTheChosenPeriodComponents_OrTheTotalInTotalPeriodsMode()
+        Const namHoc As String = "2188-2189"
+        Const setting As String = " dmThamSoHeThong WHERE ID_tham_so = 'isXepKeHoachMonTheoTongTiet' AND ID_ph = 13"
+        Dim p = NewPlan(namHoc, "TC15")
+        Dim last = CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM Plan_KeHoachMonLuaChonThanhPhanMon"))
+        Dim old = CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM" & setting))
+        Connect.Execute("UPDATE" & setting.Replace(" WHERE", " SET Gia_tri = N'0' WHERE"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = Open(namHoc, p(0), New List(Of String)), modals = Answer(New List(Of String), Function(d)
+                                                                                                        If Not TypeOf d Is Plan_KeHoachMonLuaChonThanhPhanMon Then Return False
+                                                                                                        Dim q = CType(d, Plan_KeHoachMonLuaChonThanhPhanMon)
+                                                                                                        q.grvDanhMuc.FocusedRowHandle = Enumerable.Range(0, q.grvDanhMuc.DataRowCount).Single(Function(i) CStr(q.grvDanhMuc.GetRowCellValue(i, "Loai_tiet")) = "Thuc_hanh")
+                                                                                                        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(q.grcDanhSach, {New DragEventArgs(New DataObject(q.grvDanhMuc.GetFocusedDataRow()), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+                                                                                                        q.btnCapNhat.PerformClick()
+                                                                                                        Return True
+                                                                                                    End Function)
+                Dim shown = Function() {"Ly_thuyet", "Thuc_hanh", "Tong_tiet"}.Select(Function(f) frm.grvDanhSach.Columns(f).Visible)
+                Assert.Equal({False, False, False}, shown())
+                frm.barThietLapThongTinThanhPhanMon.PerformClick()
+                Assert.Equal({False, True, False}, shown())
+                frm.tsTuyChinhTongTiet.EditValue = True
+                Assert.Equal({False, False, True}, shown())
+            End Using
+            Assert.Equal("1", CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM" & setting)))
+        Finally
+            Connect.Execute("UPDATE" & setting.Replace(" WHERE", " SET Gia_tri = N'" & old & "' WHERE"))
+            Connect.Execute("DELETE FROM Plan_KeHoachMonLuaChonThanhPhanMon WHERE ID > " & last)
+            CacheConnect.ClearCacheContainKey("Plan_KeHoachMonLuaChonThanhPhanMon")
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
     ' Every plan of the term without a credit class gets one, named by the naming rule, scoped to its class, with its
     ' weekly sessions over the plan's weeks; deleting all the period's credit classes takes them away again.
     <Fact>
