@@ -323,7 +323,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             If RowCountInternal() > 0 AndAlso Not IsLookUpView Then _focused = FirstFocusableHandle()
             If Host IsNot Nothing Then Host.SyncAll()
             RaiseOther(4, EventArgs.Empty)
-            If old <> _focused Then OnFocusedRowChanged(old, _focused)
+            ' A new source moves focus to another row even when its number is unchanged.
+            If old <> _focused OrElse _focused <> GridControl.InvalidRowHandle Then OnFocusedRowChanged(old, _focused)
         End Sub
 
         ''' Stops listening to the data source (the grid is disposed); raises no events.
@@ -1694,7 +1695,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim t As New DataTable("Grid")
             Dim cols = GetVisibleColumns()
             For Each c In cols
-                t.Columns.Add(c.GetCaption(), GetType(Object))
+                ' columns may share a caption: the name is made unique, the caption kept
+                Dim nm = c.GetCaption(), n = 1
+                While t.Columns.Contains(nm)
+                    nm = c.GetCaption() & n : n += 1
+                End While
+                t.Columns.Add(nm, GetType(Object)).Caption = c.GetCaption()
             Next
             For h = 0 To DataRowCount - 1
                 t.Rows.Add(cols.Select(Function(c)
@@ -1726,7 +1732,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim ws = p.Workbook.Worksheets.Add(If(String.IsNullOrEmpty(Name), "Sheet1", Name))
                 Dim cols = GetVisibleColumns()
                 For j = 0 To t.Columns.Count - 1
-                    ws.Cells(1, j + 1).Value = t.Columns(j).ColumnName
+                    ws.Cells(1, j + 1).Value = t.Columns(j).Caption
                     ws.Cells(1, j + 1).Style.Font.Bold = True
                 Next
                 For i = 0 To t.Rows.Count - 1
