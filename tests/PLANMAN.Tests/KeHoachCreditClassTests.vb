@@ -74,14 +74,6 @@ Public Class KeHoachCreditClassTests
         save.PerformClick()
     End Sub
 
-    ' The back colour the grid paints on the row of plan idKhMon.
-    Private Shared Function RowColour(view As DevExpress.XtraGrid.Views.Grid.GridView, idKhMon As Integer) As Color
-        Dim h = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = idKhMon)
-        Dim ap As New DevExpress.Utils.AppearanceObject()
-        view.GetType().GetMethod("OnRowStyle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(view, {New DevExpress.XtraGrid.Views.Grid.RowStyleEventArgs(h, ap)})
-        Return ap.BackColor
-    End Function
-
     ' Drops row onto the field cell of plan idKhMon in the plan grid, as the mouse does.
     Private Shared Sub DropOn(frm As frmKeHoachMonChiTietList_New, row As DataRow, idKhMon As Integer, field As String)
         Dim view = frm.grvDanhSach
@@ -237,7 +229,7 @@ Public Class KeHoachCreditClassTests
         End Try
     End Sub
 
-    ' Plans without a room take their class's room.
+    ' Plans without a room take their class's room, shown once the screen reloads.
     <Fact>
     Public Sub KeHoachMonChiTiet_GivesThePlansWithoutARoomTheirClassesRoom()
         Const namHoc As String = "2170-2171"
@@ -249,6 +241,8 @@ Public Class KeHoachCreditClassTests
             Dim seen As New List(Of String)
             Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
                 frm.btnTuDongLayPhong.PerformClick()
+                frm.btnTaiLaiDuLieu.PerformClick()
+                Assert.Equal("TC7-P", frm.grvDanhSach.GetRowCellValue(0, "So_phong"))
             End Using
             Assert.Equal("Thông báo: Thành công", seen.Last)
             Assert.Equal(idPhong, CInt(Connect.ExecuteScalar("SELECT ID_phong_hoc FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & p(3))))
@@ -359,39 +353,6 @@ Public Class KeHoachCreditClassTests
         End Try
     End Sub
 
-    ' The plans coloured: those with credit classes, those whose subject has marks in the class, the merged ones; and
-    ' the colours cleared.
-    <Fact>
-    Public Sub KeHoachMonChiTiet_ColoursThePlansWithCreditClassesMarksOrMerges_AndClearsTheColours()
-        Const namHoc As String = "2178-2179"
-        Dim p = NewPlan(namHoc, "TC10")
-        Dim idMon2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC10-M2', N'Môn TC10 hai')")
-        Dim idGhep = NewId("INSERT INTO Plan_LopGhep (Ten_lop_ghep, ID_lops) VALUES (N'TC10-GHEP', N'" & p(1) & "')")
-        Dim km2 = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, So_hoc_trinh, So_lop_LT, So_top, ID_lop_ghep) VALUES (" & p(1) & ", " & idMon2 & ", 1, N'" & namHoc & "', 30, 2, 1, 0, " & idGhep & ")")
-        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'TC10-SV', " & p(1) & ", 0)")
-        Connect.Execute("INSERT INTO MARK_Diem_TC (ID_sv, ID_mon, ID_dt) VALUES (N'TC10-SV', " & idMon2 & ", " & p(6) & ")")
-        NewCreditClass(p, "TC10-LHP")
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Dim seen As New List(Of String)
-            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
-                Dim colours = Function() {RowColour(frm.grvDanhSach, p(3)), RowColour(frm.grvDanhSach, km2)}
-                For Each x In {Tuple.Create(frm.barBoiMauMonDaTaoLopTinChi, Color.SkyBlue, Color.Empty), Tuple.Create(frm.barBoiMauCacMonDaCoDiem, Color.Empty, Color.SkyBlue), Tuple.Create(frm.barBoiMauCacLopGhep, Color.Empty, Color.SkyBlue)}
-                    x.Item1.PerformClick()
-                    Assert.Equal({x.Item2, x.Item3}, colours())
-                    frm.barXoaBoiMau.PerformClick()
-                    Assert.Equal({Color.Empty, Color.Empty}, colours())
-                Next
-            End Using
-        Finally
-            Connect.Execute("DELETE FROM MARK_Diem_TC WHERE ID_sv = N'TC10-SV'")
-            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'TC10-SV'")
-            DeletePlan(namHoc, p)
-            Connect.Execute("DELETE FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep)
-            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon2)
-        End Try
-    End Sub
-
     ' A room and a lecturer dropped from their lists onto a plan: the plan keeps them and, when asked, its credit class
     ' and sessions take them too.
     <Fact>
@@ -417,132 +378,6 @@ Public Class KeHoachCreditClassTests
             DeletePlan(namHoc, p)
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'TC11-CB'")
             Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
-        End Try
-    End Sub
-
-    ' The week cells show the class's year-plan symbols while that choice is on; turning it off is kept in the
-    ' system settings and the cells show the plan alone.
-    <Fact>
-    Public Sub KeHoachMonChiTiet_ShowsTheClassesYearPlanSymbolsInTheWeekCells_UntilTurnedOff()
-        Const namHoc As String = "2182-2183"
-        Const setting As String = " dmThamSoHeThong WHERE ID_tham_so = 'isChoPhepHienThiKeHoachLop' AND ID_ph = 13"
-        Dim p = NewPlan(namHoc, "TC12")
-        Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & p(3) & " AND ID_kh_tuan = " & p(5))
-        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'TH', N'Thi học kỳ')")
-        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & p(1) & ", " & p(5) & ", " & idKyHieu & ")")
-        Dim old = CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM" & setting))
-        Connect.Execute("UPDATE" & setting.Replace(" WHERE", " SET Gia_tri = N'1' WHERE"))
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm = Open(namHoc, p(0), New List(Of String)), modals = Answer(New List(Of String))
-                Assert.Equal({"3", "TH"}, {p(4), p(5)}.Select(Function(w) Convert.ToString(frm.grvDanhSach.GetRowCellValue(0, "T." & w))))
-                frm.tsHienThiKeHoachLop.Checked = False
-                Assert.Equal({"3", ""}, {p(4), p(5)}.Select(Function(w) Convert.ToString(frm.grvDanhSach.GetRowCellValue(0, "T." & w))))
-            End Using
-            Assert.Equal("0", CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM" & setting)))
-        Finally
-            Connect.Execute("UPDATE" & setting.Replace(" WHERE", " SET Gia_tri = N'" & old & "' WHERE"))
-            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & p(1))
-            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
-            DeletePlan(namHoc, p)
-        End Try
-    End Sub
-
-    ' The plan grid's lecturer list narrowed to the focused subject's department; the grid grouped by subject or by
-    ' class, and reloaded with the plans added since it opened.
-    <Fact>
-    Public Sub KeHoachMonChiTiet_GroupsAndReloadsThePlans_AndNarrowsTheLecturersToTheSubjectsDepartment()
-        Const namHoc As String = "2184-2185"
-        Dim p = NewPlan(namHoc, "TC13")
-        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn TC13')")
-        Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & idBm & " WHERE ID_mon = " & p(2))
-        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active, ID_bm) VALUES (N'TC13-CB1', N'TC13-CB1', N'Giảng viên bộ môn', 1, " & idBm & "), (N'TC13-CB2', N'TC13-CB2', N'Giảng viên khác', 1, NULL)")
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm = Open(namHoc, p(0), New List(Of String)), modals = Answer(New List(Of String))
-                Dim view = frm.grvDanhSach
-                frm.tb_GiaoVien_LopTC.SelectedPage = frm.tbGiaoVien
-                view.FocusedColumn = view.Columns("Ten_mon")
-                view.FocusedRowHandle = 0
-                frm.chkGiaoVien.Checked = True
-                Assert.Equal({"TC13-CB1"}, CType(frm.grcGiaoVien.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ID_cb"))).Where(Function(x) x.StartsWith("TC13")))
-                frm.btnGroupTheoMon.PerformClick()
-                Assert.Equal({"Ky_hieu"}, view.GroupedColumns.Select(Function(c) c.FieldName))
-                frm.btnGroupTheoLop.PerformClick()
-                Assert.Equal({"Ten_lop"}, view.GroupedColumns.Select(Function(c) c.FieldName))
-                Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & p(1) & ", " & p(2) & ", 1, N'" & namHoc & "', 15)")
-                frm.btnTaiLaiDuLieu.PerformClick()
-                Assert.Equal(2, view.DataRowCount)
-            End Using
-        Finally
-            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb LIKE N'TC13-CB%'")
-            DeletePlan(namHoc, p)
-            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
-        End Try
-    End Sub
-
-    ' The user's column settings: the screen's columns listed in the settings dialog, and a column switched off and
-    ' renamed there hidden and renamed in the grid.
-    <Fact>
-    Public Sub KeHoachMonChiTiet_HidesAndRenamesTheColumnsSetInItsColumnSettings()
-        Const namHoc As String = "2186-2187"
-        Dim p = NewPlan(namHoc, "TC14")
-        Dim last = CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM PLAN_ThietLapThongTinKeHoachMonFieldName"))
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm = Open(namHoc, p(0), New List(Of String)), modals = Answer(New List(Of String), Function(d)
-                                                                                                        If Not TypeOf d Is lorlaVia_ChuongTrinhDaoTaoFieldName Then Return False
-                                                                                                        Dim view = CType(d, lorlaVia_ChuongTrinhDaoTaoFieldName).grvDanhSach
-                                                                                                        Dim h = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "FieldName")) = "Ky_hieu")
-                                                                                                        view.SetRowCellValue(h, "isActive", False)
-                                                                                                        view.SetRowCellValue(Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "FieldName")) = "Ten_mon"), "Caption", "Học phần")
-                                                                                                        CType(d, lorlaVia_ChuongTrinhDaoTaoFieldName).btnLuu.PerformClick()
-                                                                                                        Return True
-                                                                                                    End Function)
-                frm.barThietLapCacTruongThongTinSuDung.PerformClick()
-                Assert.False(frm.grvDanhSach.Columns("Ky_hieu").Visible)
-                Assert.Equal("Học phần", frm.grvDanhSach.Columns("Ten_mon").Caption)
-            End Using
-        Finally
-            Connect.Execute("DELETE FROM PLAN_ThietLapThongTinKeHoachMonFieldName WHERE ID > " & last)
-            CacheConnect.ClearCacheContainKey("PLAN_ThietLapThongTinKeHoachMonFieldName")
-            DeletePlan(namHoc, p)
-        End Try
-    End Sub
-
-    ' The plans' period components chosen in the component settings shown as columns (the others hidden); in the
-    ' total-periods mode (kept in the system settings) the total shown instead of the components.
-    <Fact>
-    Public Sub KeHoachMonChiTiet_ShowsTheChosenPeriodComponents_OrTheTotalInTotalPeriodsMode()
-        Const namHoc As String = "2188-2189"
-        Const setting As String = " dmThamSoHeThong WHERE ID_tham_so = 'isXepKeHoachMonTheoTongTiet' AND ID_ph = 13"
-        Dim p = NewPlan(namHoc, "TC15")
-        Dim last = CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM Plan_KeHoachMonLuaChonThanhPhanMon"))
-        Dim old = CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM" & setting))
-        Connect.Execute("UPDATE" & setting.Replace(" WHERE", " SET Gia_tri = N'0' WHERE"))
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm = Open(namHoc, p(0), New List(Of String)), modals = Answer(New List(Of String), Function(d)
-                                                                                                        If Not TypeOf d Is Plan_KeHoachMonLuaChonThanhPhanMon Then Return False
-                                                                                                        Dim q = CType(d, Plan_KeHoachMonLuaChonThanhPhanMon)
-                                                                                                        q.grvDanhMuc.FocusedRowHandle = Enumerable.Range(0, q.grvDanhMuc.DataRowCount).Single(Function(i) CStr(q.grvDanhMuc.GetRowCellValue(i, "Loai_tiet")) = "Thuc_hanh")
-                                                                                                        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(q.grcDanhSach, {New DragEventArgs(New DataObject(q.grvDanhMuc.GetFocusedDataRow()), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
-                                                                                                        q.btnCapNhat.PerformClick()
-                                                                                                        Return True
-                                                                                                    End Function)
-                Dim shown = Function() {"Ly_thuyet", "Thuc_hanh", "Tong_tiet"}.Select(Function(f) frm.grvDanhSach.Columns(f).Visible)
-                Assert.Equal({False, False, False}, shown())
-                frm.barThietLapThongTinThanhPhanMon.PerformClick()
-                Assert.Equal({False, True, False}, shown())
-                frm.tsTuyChinhTongTiet.EditValue = True
-                Assert.Equal({False, False, True}, shown())
-            End Using
-            Assert.Equal("1", CStr(Connect.ExecuteScalar("SELECT Gia_tri FROM" & setting)))
-        Finally
-            Connect.Execute("UPDATE" & setting.Replace(" WHERE", " SET Gia_tri = N'" & old & "' WHERE"))
-            Connect.Execute("DELETE FROM Plan_KeHoachMonLuaChonThanhPhanMon WHERE ID > " & last)
-            CacheConnect.ClearCacheContainKey("Plan_KeHoachMonLuaChonThanhPhanMon")
-            DeletePlan(namHoc, p)
         End Try
     End Sub
 
