@@ -323,7 +323,8 @@ Public Class KeHoachCreditClassTests
     Public Sub KeHoachMonChiTiet_NamesTheCreditClassesByTheRulesSetInItsDialogs()
         Const namHoc As String = "2176-2177"
         Dim p = NewPlan(namHoc, "TC9")
-        Dim last = CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM PLAN_QuyDinhKyHieuLopTinChi_TC"))
+        Dim tables = {"PLAN_QuyDinhTenLopTinChi_TC", "PLAN_QuyDinhKyHieuLopTinChi_TC"}
+        Dim last = tables.Select(Function(t) CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM " & t))).ToArray()
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
@@ -347,8 +348,9 @@ Public Class KeHoachCreditClassTests
             Assert.Equal({"TC9-LOPTC9-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
             Assert.Equal("TC9-M", Connect.ExecuteScalar("SELECT Ky_hieu_lop_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & p(0)))
         Finally
-            Connect.Execute("DELETE FROM PLAN_QuyDinhTenLopTinChi_TC WHERE Thanh_phan = N'Ten_lop'")
-            Connect.Execute("DELETE FROM PLAN_QuyDinhKyHieuLopTinChi_TC WHERE ID > " & last)
+            For i = 0 To 1
+                Connect.Execute("DELETE FROM " & tables(i) & " WHERE ID > " & last(i))
+            Next
             DeletePlan(namHoc, p)
         End Try
     End Sub
