@@ -57,4 +57,54 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' Term timetable export (menu 207): the system filter keeps its classes' subjects, the department filter its subjects,
+    ' and Delete over a subject's selected weeks (confirmed) removes its periods there.
+    <Fact>
+    Public Sub XuatTKB_FiltersBySystemAndDepartment_AndDeletesTheSelectedWeeks()
+        Const namHoc As String = "2072-2073"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim hes = {"Hệ TKB A", "Hệ TKB B"}.Select(Function(t) NewId("INSERT INTO dmHe (Ten_he) VALUES (N'" & t & "')")).ToArray()
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'BM xuất TKB')")
+        Dim lops = {0, 1}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'XTL-" & i & "', " & hes(i) & ", 72, 0)")).ToArray()
+        Dim mons = {0, 1}.Select(Function(i) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XTM-" & i & "', N'Môn lọc " & i & "', " & If(i = 0, idBm.ToString, "NULL") & ")")).ToArray()
+        Dim khs = {0, 1}.Select(Function(i) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, STT_mon) VALUES (" & lops(i) & ", " & mons(i) & ", 1, N'" & namHoc & "', 8, 0, 1)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & khs(0) & ", " & plan(1) & ", 4), (" & khs(0) & ", " & plan(2) & ", 4)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmKeHoachMonChiTiet_Xuat_TKB()
+                frm.Show()
+                Using open = PlanTests.OnModal(seen, Sub(d)
+                                                         CType(d, frmKeHoachMonChiTietOpen).luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                         CType(d, frmKeHoachMonChiTietOpen).cmdOpen.PerformClick()
+                                                     End Sub)
+                    frm.cmdOpen.PerformClick()
+                End Using
+                Dim fg = frm.fg
+                Dim shown = Function() Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Select(Function(i) CStr(fg(i, 0))).Where(Function(t) t.StartsWith("Môn lọc")).ToList()
+                Assert.Equal({"Môn lọc 0", "Môn lọc 1"}, shown().OrderBy(Function(t) t))
+                frm.cmbID_he.SelectedValue = hes(1)
+                Assert.Equal({"Môn lọc 1"}, shown())
+                frm.cmbID_he.SelectedValue = 0
+                frm.cmbID_bo_mon.SelectedValue = idBm
+                Assert.Equal({"Môn lọc 0"}, shown())
+                Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "ID_kh_mon")) = khs(0).ToString)
+                fg.Select(r, fg.Cols.IndexOf("T." & plan(1)), r, fg.Cols.IndexOf("T." & plan(2)))
+                Using answer As New Dialogs("Yes")
+                    GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(fg, {New KeyEventArgs(Keys.Delete)})
+                    Assert.Single(answer.Seen)
+                End Using
+            End Using
+            Assert.Single(seen)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & khs(0))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", khs) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", khs) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he IN (" & String.Join(",", hes) & ")")
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
