@@ -107,4 +107,43 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' Placing periods by hand on the subject-plan screen (102): the periods a week edited in the dialog are totalled under
+    ' its grid, and the week cells take theory plus practice.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_XepTiet_TotalsTheEditedPeriodsAWeek_AndPlacesThem()
+        Const namHoc As String = "2074-2075"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'XTT-LOP1', 74, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'XTT-M1', N'Môn tổng tiết')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 10)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), totals As String = ""
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim x = TryCast(d, frmKeHoachMonChiTietXepTiet)
+                                                       If x Is Nothing Then Return
+                                                       x.grvDanhSach.SetRowCellValue(0, "So_tiet_thuc_hanh", 2)
+                                                       totals = x.lblTong_ly_thuyet.Text & "+" & x.lblTong_thuc_hanh.Text
+                                                       x.cmdSave.PerformClick()
+                                                   End Sub)
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = idKhMon)
+                view.ClearSelection()
+                view.FocusedRowHandle = h
+                view.FocusedColumn = view.Columns("T." & plan(1))
+                view.SelectCell(h, view.Columns("T." & plan(1)))
+                KeyPress(frm.grcDanhSach.Controls.OfType(Of DataGridView)().First(), "4"c)
+                Assert.Equal("6", view.GetRowCellValue(h, "T." & plan(1)).ToString)
+            End Using
+            Assert.Equal("4+2", totals)
+            Assert.Equal(6, CInt(Connect.ExecuteScalar("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " AND ID_kh_tuan = " & plan(1))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
