@@ -146,4 +146,47 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' The subject-plan screen's Open dialog creates the term's plan (its Create button), then opens it: the subject's
+    ' periods are spread over the chosen weeks and shown.
+    <Fact>
+    Public Sub KeHoachMonChiTietOpen_CreatesTheTermsPlan_ThenOpensIt()
+        Const namHoc As String = "2076-2077"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'OTM-LOP1', 76, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'OTM-M1', N'Môn tạo khi mở')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 9, 4)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmKeHoachMonChiTietList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmKeHoachMonChiTietCreate Then
+                                                           Dim c = CType(d, frmKeHoachMonChiTietCreate)
+                                                           c.luHocKy.EditValue = 1
+                                                           c.luNamHoc.EditValue = namHoc
+                                                           c.luTuTuan.EditValue = 1
+                                                           c.luDenTuan.EditValue = 2
+                                                           c.cmdCreate.PerformClick()
+                                                       ElseIf TypeOf d Is frmKeHoachMonChiTietOpen Then
+                                                           Dim o = CType(d, frmKeHoachMonChiTietOpen)
+                                                           o.cmdCreate.PerformClick()
+                                                           o.luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                           o.cmdOpen.PerformClick()
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.barMo.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = idKhMon)
+                Assert.Equal({"7", "6"}, {view.GetRowCellValue(h, "T." & plan(1)).ToString, view.GetRowCellValue(h, "T." & plan(2)).ToString})
+            End Using
+            Assert.Equal(3, seen.Count)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
