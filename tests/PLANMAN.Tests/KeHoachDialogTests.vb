@@ -189,4 +189,33 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' The year plan's Open dialog (screen 101) creates a year plan (its Create button): the new year is listed to be opened.
+    <Fact>
+    Public Sub KeHoachNamOpen_CreatesAYearPlan_AndListsIt()
+        Const namHoc As String = "2078-2079"
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), years As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmLapKeHoachNamCreate Then
+                                                           d.Controls.OfType(Of TextBox)().Single().Text = namHoc
+                                                           d.Controls.OfType(Of NumericUpDown)().First().Value = 4
+                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Tạo").PerformClick()
+                                                       ElseIf TypeOf d Is frmKeHoachNamOpen_New Then
+                                                           Dim o = CType(d, frmKeHoachNamOpen_New)
+                                                           o.cmdCreate.PerformClick()
+                                                           years.AddRange(CType(o.luNamHoc.Properties.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Nam_hoc"))))
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Contains(namHoc, years)
+            Assert.Equal(4, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachTuan t JOIN PLAN_KeHoachNam n ON n.ID_kh = t.ID_kh WHERE n.Nam_hoc = N'" & namHoc & "'")))
+        Finally
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
