@@ -218,4 +218,50 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' Choosing a class's subjects (102, Chọn môn): ticking all the curriculum subjects of the filtered term adds just those,
+    ' the periods edited in the chosen list are saved, and ticking all the chosen ones removes their plans.
+    <Fact>
+    Public Sub ChonMonLop_AddsTheFilteredTermsSubjects_SavesTheirPeriods_AndRemovesThem()
+        Const namHoc As String = "2080-2081"
+        PlanTests.NewTermPlan(namHoc)
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (NULL)")
+        Dim mons = {"CML-A", "CML-B", "CML-C"}.Select(Function(k) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & k & "', N'Môn " & k & "')")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, So_hoc_trinh) VALUES (" & idDt & ", " & mons(0) & ", 1, 30, 2), (" & idDt & ", " & mons(1) & ", 2, 45, 3), (" & idDt & ", " & mons(2) & ", 2, 15, 1)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, Khoa_hoc, Ra_truong, Lop_chuyen_nganh) VALUES (N'CML-LOP1', " & idDt & ", 80, 0, 1)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & mons(0) & ", 1, N'" & namHoc & "', 30)")
+        Dim planned = Function() String.Join(",", Connect.SelectTable("SELECT m.Ky_hieu, k.Ly_thuyet FROM PLAN_KeHoachMon k JOIN dmMonHoc m ON m.ID_mon = k.ID_mon WHERE k.ID_lop = " & idLop & " ORDER BY m.Ky_hieu").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1)))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), states As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim c = TryCast(d, frmKeHoachMonChiTietChonMonLop)
+                                                       If c Is Nothing Then Return
+                                                       c.luKyThu.EditValue = 2
+                                                       c.chkAll.Checked = True
+                                                       c.btnThem.PerformClick()
+                                                       states.Add(planned())
+                                                       Dim v = c.grvViewMonTrongKy
+                                                       v.SetRowCellValue(Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_mon")) = mons(1)), "Ly_thuyet", 40)
+                                                       c.cmdSave.PerformClick()
+                                                       states.Add(planned())
+                                                       c.chkAll1.Checked = True
+                                                       c.btnXoa.PerformClick()
+                                                   End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "CML-LOP1")
+                frm.barChonMon.PerformClick()
+            End Using
+            Assert.Equal({"CML-A:30,CML-B:45,CML-C:15", "CML-A:30,CML-B:40,CML-C:15"}, states)
+            Assert.Equal("", planned())
+            Assert.Equal(3, seen.Count)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class

@@ -5,6 +5,7 @@ Namespace ESS.Bussines
     ' Subject plans of a term (PLAN_KeHoachMon): the loaded list, the class curriculum to choose from, and their writes.
     Public Class KeHoachMon_BLL
         Private ReadOnly mList As New List(Of KeHoachMon)
+        Private ReadOnly mDeleted As New HashSet(Of Integer)
         Private ReadOnly mHoc_ky As Integer
         Private ReadOnly mNam_hoc As String = ""
 
@@ -40,7 +41,7 @@ Namespace ESS.Bussines
 
         ' Index in the loaded list of the plan of subject ID_mon for class ID_lop, or -1.
         Public Function Tim_mon_hoc(ID_mon As Integer, ID_lop As Integer) As Integer
-            Return mList.FindIndex(Function(k) k.ID_mon = ID_mon AndAlso k.ID_lop = ID_lop)
+            Return mList.FindIndex(Function(k) k.ID_mon = ID_mon AndAlso k.ID_lop = ID_lop AndAlso Not mDeleted.Contains(k.ID_kh_mon))
         End Function
 
         ' The curriculum subjects of the class (its ID_dt), with the term they belong to; the curriculum sets no group count (So_top).
@@ -200,7 +201,7 @@ Namespace ESS.Bussines
         Public Sub Delete_KeHoachMon(ID_kh_mon As Integer)
             X("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = @id", P("@id", ID_kh_mon))
             X("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = @id", P("@id", ID_kh_mon))
-            mList.RemoveAll(Function(k) k.ID_kh_mon = ID_kh_mon)
+            mDeleted.Add(ID_kh_mon) ' kept in the list: the callers delete while walking it by index
         End Sub
     End Class
 End Namespace
