@@ -264,4 +264,49 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' Importing a timetable from Excel (credit timetable screen 203, Chức năng > Import): the rows are shown with their
+    ' errors, and Nhập writes the sessions of the rows without one.
+    <Fact>
+    Public Sub ImportTKB_ShowsTheSheetsRowsWithTheirErrors_AndWritesTheGoodOnes()
+        Dim idTc = NewId("INSERT INTO PLAN_LopTinChi_TC (Ten_lop_hp) VALUES (N'IMP-HP1')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-IMP')")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "IMP-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            Dim ws = pkg.Workbook.Worksheets.Add("TKB")
+            Dim cells = {({"Ten_lop_hp", "Thu", "Tiet", "So_tiet", "So_phong"}), ({"IMP-HP1", "3", "1", "3", "P-IMP"}), ({"IMP-KHONG", "4", "2", "2", ""})}
+            For r = 0 To 2
+                For c = 0 To 4
+                    ws.Cells(r + 1, c + 1).Value = If(r > 0 AndAlso c > 0 AndAlso c < 4, CObj(CInt(cells(r)(c))), cells(r)(c))
+                Next
+            Next
+            pkg.Save()
+        End Using
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), errors As New List(Of String)
+            Using frm As New frmXepThoiKhoaBieuTinChiVALLALIN(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim all = d.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+                                                       If TypeOf d Is frmImportTKB Then
+                                                           all.OfType(Of Button)().First(Function(b) b.Text = "Chọn tệp...").PerformClick()
+                                                           errors.AddRange(CType(all.OfType(Of DataGridView)().Single().DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Loi"))))
+                                                           all.OfType(Of Button)().First(Function(b) b.Text = "Nhập").PerformClick()
+                                                       ElseIf all.OfType(Of ComboBox)().Any(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown) Then
+                                                           all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                                           all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.mnImportThoiKhoaBieu.PerformClick()
+            End Using
+            Assert.Equal({"", "không có lớp tín chỉ"}, errors)
+            Assert.Equal(3, seen.Count)
+            Assert.Equal("3:1:3:" & idPhong, String.Join(",", Connect.SelectTable("SELECT Thu, Tiet, So_tiet, ID_phong FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & idTc).Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & idTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & idTc)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+        End Try
+    End Sub
 End Class
