@@ -309,4 +309,48 @@ Public Class KeHoachDialogTests
             Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
         End Try
     End Sub
+    ' The choose-subjects dialog's column settings (Cài đặt thông tin): a renamed column and a hidden one apply to both
+    ' subject lists.
+    <Fact>
+    Public Sub ChonMonLop_AppliesTheUsersColumnSettings()
+        Const namHoc As String = "2082-2083"
+        PlanTests.NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong, Lop_chuyen_nganh) VALUES (N'CMS-LOP1', 82, 0, 1)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'CMS-M1', N'Môn cài đặt')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30)")
+        Dim lastId = CInt(Connect.ExecuteScalar("SELECT ISNULL(MAX(ID), 0) FROM PLAN_ThietLapThongTinChonMonKeHoachMonFieldName"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), shown As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim t = TryCast(d, lorlaVia_ChuongTrinhDaoTaoFieldName)
+                                                       If t IsNot Nothing Then
+                                                           Dim v = t.grvDanhSach
+                                                           Dim row = Function(f As String) Enumerable.Range(0, v.DataRowCount).Single(Function(h) CStr(v.GetRowCellValue(h, "FieldName")) = f)
+                                                           v.SetRowCellValue(row("Ten_mon"), "Caption", "Học phần")
+                                                           v.SetRowCellValue(row("Ky_hieu"), "isActive", False)
+                                                           t.btnLuu.PerformClick()
+                                                       ElseIf TypeOf d Is frmKeHoachMonChiTietChonMonLop Then
+                                                           Dim c = CType(d, frmKeHoachMonChiTietChonMonLop)
+                                                           c.btnCaiDatThongTinMonSuDung.PerformClick()
+                                                           For Each g In {c.grvViewCTDTChiTiet, c.grvViewMonTrongKy}
+                                                               shown.Add(g.Columns("Ten_mon").Caption & "," & g.Columns("Ky_hieu").Visible)
+                                                           Next
+                                                       End If
+                                                   End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "CMS-LOP1")
+                frm.barChonMon.PerformClick()
+            End Using
+            Assert.Equal({"Học phần,False", "Học phần,False"}, shown)
+            Assert.Equal(4, seen.Count)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ThietLapThongTinChonMonKeHoachMonFieldName WHERE ID > " & lastId)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
