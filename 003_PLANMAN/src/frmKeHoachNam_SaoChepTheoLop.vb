@@ -63,7 +63,7 @@ Public Class frmKeHoachNam_SaoChepTheoLop
     Private Sub cmbID_chuyen_nganh_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbID_chuyen_nganh.SelectedIndexChanged
         Try
             If cmbID_chuyen_nganh.Text.Trim = "" Then Exit Sub
-            SQL = "SELECT ID_lop,Ten_lop FROM STU_LOP WHERE ID_he=" & mID_he & " AND Khoa_hoc=" & cmbKhoa_hoc.Text _
+            SQL = "SELECT ID_lop,Ten_lop FROM STU_LOP WHERE ID_he=" & cmbID_he.SelectedValue & " AND Khoa_hoc=" & cmbKhoa_hoc.Text _
                             & IIf(cmbID_chuyen_nganh.SelectedValue = -1, "", " AND ID_chuyen_nganh=" & cmbID_chuyen_nganh.SelectedValue)
             Dim dt As DataTable = clsDM.LoadDanhMuc(SQL)
             ' Chon is a client-only column; a new column holds DBNull, so each row is set to False

@@ -353,4 +353,31 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' Copy a class's plan (menu 105): the system, intake and specialisation chosen list their classes to tick.
+    <Fact>
+    Public Sub KeHoachNam_SaoChepTheoLop_ListsTheClassesOfTheChosenSystemIntakeAndSpecialisation()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ liệt kê')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN liệt kê')")
+        Dim lops = {"LK-A", "LK-B"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, Ra_truong) VALUES (N'" & t & "', " & idHe & ", 84, " & idCn & ", 0)")).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim listed As New List(Of String)
+            Using frm As New frmKeHoachNam_SaoChepTheoLop(),
+                  answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      If d IsNot frm Then Return
+                                                                      frm.cmbID_he.SelectedValue = idHe
+                                                                      frm.cmbKhoa_hoc.SelectedValue = 84
+                                                                      frm.cmbID_chuyen_nganh.SelectedValue = idCn
+                                                                      Dim v = frm.grvLopGan
+                                                                      listed.AddRange(Enumerable.Range(0, v.DataRowCount).Select(Function(i) CStr(v.GetRowCellValue(i, "Ten_lop"))))
+                                                                  End Sub)
+                frm.ShowDialog()
+            End Using
+            Assert.Equal({"LK-A", "LK-B"}, listed.OrderBy(Function(t) t))
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class
