@@ -380,4 +380,43 @@ Public Class KeHoachDialogTests
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
+    ' The choose-subjects dialog: focusing another class in its class list shows that class's curriculum and chosen subjects.
+    <Fact>
+    Public Sub ChonMonLop_ShowsTheListsOfTheFocusedClass()
+        Const namHoc As String = "2086-2087"
+        PlanTests.NewTermPlan(namHoc)
+        Dim dts = {0, 1}.Select(Function(i) NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (NULL)")).ToArray()
+        Dim mons = {"CSW-A", "CSW-B"}.Select(Function(k) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & k & "', N'Môn " & k & "')")).ToArray()
+        Dim lops = {0, 1}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, Khoa_hoc, Ra_truong, Lop_chuyen_nganh) VALUES (N'CSW-LOP" & i & "', " & dts(i) & ", 86, 0, 1)")).ToArray()
+        For i = 0 To 1
+            Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet) VALUES (" & dts(i) & ", " & mons(i) & ", 1, 30)")
+            Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & lops(i) & ", " & mons(i) & ", 1, N'" & namHoc & "', 30)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), shown As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       Dim c = TryCast(d, frmKeHoachMonChiTietChonMonLop)
+                                                       If c Is Nothing Then Return
+                                                       c.grvLop.ApplyFindFilter("")
+                                                       c.grvLop.FocusedRowHandle = Enumerable.Range(0, c.grvLop.DataRowCount).Single(Function(i) CStr(c.grvLop.GetRowCellValue(i, "Ten_lop")) = "CSW-LOP1")
+                                                       For Each g In {c.grvViewCTDTChiTiet, c.grvViewMonTrongKy}
+                                                           shown.Add(g.ViewCaption & ":" & String.Join(",", Enumerable.Range(0, g.DataRowCount).Select(Function(i) CStr(g.GetRowCellValue(i, "Ky_hieu")))))
+                                                       Next
+                                                   End Sub)
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "CSW-LOP0")
+                frm.barChonMon.PerformClick()
+            End Using
+            Assert.Equal({"CHƯƠNG TRÌNH ĐÀO TẠO LỚP CSW-LOP1:CSW-B", "MÔN ĐÃ CHỌN CỦA LỚP CSW-LOP1:CSW-B"}, shown)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt IN (" & String.Join(",", dts) & ")")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt IN (" & String.Join(",", dts) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
