@@ -419,4 +419,41 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' The subject-plan screen's Open dialog: the system chosen there limits the classes whose plans are opened.
+    <Fact>
+    Public Sub KeHoachMonChiTietOpen_OpensThePlansOfTheChosenSystemsClasses()
+        Const namHoc As String = "2084-2085"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim hes = {"Hệ mở KH A", "Hệ mở KH B"}.Select(Function(t) NewId("INSERT INTO dmHe (Ten_he) VALUES (N'" & t & "')")).ToArray()
+        Dim idKyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu) VALUES (N'Ô', N'Học mở KH')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'OKH-M1', N'Môn mở theo hệ')")
+        Dim lops = {0, 1}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'OKH-LOP" & i & "', " & hes(i) & ", 2080, 0)")).ToArray()
+        For Each l In lops
+            Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & l & ", " & plan(1) & ", " & idKyHieu & ")")
+            Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmKeHoachMonChiTietList_New(),
+                  answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      Dim o = CType(d, frmKeHoachMonChiTietOpen)
+                                                                      o.luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                                      o.luID_he.EditValue = hes(1)
+                                                                      o.cmdOpen.PerformClick()
+                                                                  End Sub)
+                frm.Show()
+                frm.barMo.PerformClick()
+                Dim view = frm.grvDanhSach
+                Assert.Equal({"OKH-LOP1"}, Enumerable.Range(0, view.RowCount).Select(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop"))).Where(Function(t) t.StartsWith("OKH-")).Distinct())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & idKyHieu)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he IN (" & String.Join(",", hes) & ")")
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
