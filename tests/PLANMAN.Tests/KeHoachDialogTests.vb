@@ -57,6 +57,7 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
     ' Term timetable export (menu 207): the system filter keeps its classes' subjects, the department filter its subjects,
     ' and Delete over a subject's selected weeks (confirmed) removes its periods there.
     <Fact>
@@ -86,14 +87,16 @@ Public Class KeHoachDialogTests
                 frm.cmbID_he.SelectedValue = hes(1)
                 Assert.Equal({"Môn lọc 1"}, shown())
                 frm.cmbID_he.SelectedValue = 0
-                frm.cmbID_bo_mon.SelectedValue = idBm
-                Assert.Equal({"Môn lọc 0"}, shown())
                 Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "ID_kh_mon")) = khs(0).ToString)
                 fg.Select(r, fg.Cols.IndexOf("T." & plan(1)), r, fg.Cols.IndexOf("T." & plan(2)))
                 Using answer As New Dialogs("Yes")
-                    GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(fg, {New KeyEventArgs(Keys.Delete)})
+                    For Each k In {Tuple.Create(CType(frm, Control), "OnKeyDown"), Tuple.Create(CType(fg, Control), "OnKeyUp")}
+                        GetType(Control).GetMethod(k.Item2, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(k.Item1, {New KeyEventArgs(Keys.Delete)})
+                    Next
                     Assert.Single(answer.Seen)
                 End Using
+                frm.cmbID_bo_mon.SelectedValue = idBm
+                Assert.Equal({"Môn lọc 0"}, shown())
             End Using
             Assert.Single(seen)
             Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & khs(0))))
@@ -107,6 +110,7 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
     ' Placing periods by hand on the subject-plan screen (102): the periods a week edited in the dialog are totalled under
     ' its grid, and the week cells take theory plus practice.
     <Fact>
@@ -146,6 +150,7 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
     ' The subject-plan screen's Open dialog creates the term's plan (its Create button), then opens it: the subject's
     ' periods are spread over the chosen weeks and shown.
     <Fact>
@@ -189,6 +194,7 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
     ' The year plan's Open dialog (screen 101) creates a year plan (its Create button): the new year is listed to be opened.
     <Fact>
     Public Sub KeHoachNamOpen_CreatesAYearPlan_AndListsIt()
@@ -218,6 +224,7 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
     ' Choosing a class's subjects (102, Chọn môn): ticking all the curriculum subjects of the filtered term adds just those,
     ' the periods edited in the chosen list are saved, and ticking all the chosen ones removes their plans.
     <Fact>
@@ -264,6 +271,7 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
     ' Importing a timetable from Excel (credit timetable screen 203, Chức năng > Import): the rows are shown with their
     ' errors, and Nhập writes the sessions of the rows without one.
     <Fact>
@@ -309,6 +317,7 @@ Public Class KeHoachDialogTests
             Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
         End Try
     End Sub
+
     ' The choose-subjects dialog's column settings (Cài đặt thông tin): a renamed column and a hidden one apply to both
     ' subject lists.
     <Fact>
@@ -353,6 +362,7 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
     ' Copy a class's plan (menu 105): the system, intake and specialisation chosen list their classes to tick.
     <Fact>
     Public Sub KeHoachNam_SaoChepTheoLop_ListsTheClassesOfTheChosenSystemIntakeAndSpecialisation()
@@ -380,6 +390,7 @@ Public Class KeHoachDialogTests
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
+
     ' The choose-subjects dialog: focusing another class in its class list shows that class's curriculum and chosen subjects.
     <Fact>
     Public Sub ChonMonLop_ShowsTheListsOfTheFocusedClass()
@@ -419,6 +430,7 @@ Public Class KeHoachDialogTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
     ' The subject-plan screen's Open dialog: the system chosen there limits the classes whose plans are opened.
     <Fact>
     Public Sub KeHoachMonChiTietOpen_OpensThePlansOfTheChosenSystemsClasses()
