@@ -118,8 +118,8 @@ Public Class CreditPlanScreenTests
             Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & id & "', N'" & id & "', N'Người nhận', 1)")
             Connect.Execute("INSERT INTO Plan_ThongBao_NguoiNhan (ID_thong_bao, ID_cb_nhan, Ngay_nhan) VALUES (" & tb & ", N'" & id & "', GETDATE())")
         Next
-        Dim press = Sub(v As DevExpress.XtraGrid.Views.Grid.GridView, c As DevExpress.XtraGrid.Columns.GridColumn, b As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
-                        v.FocusedRowHandle = 0
+        Dim press = Sub(v As DevExpress.XtraGrid.Views.Grid.GridView, h As Integer, c As DevExpress.XtraGrid.Columns.GridColumn, b As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+                        v.FocusedRowHandle = h
                         v.FocusedColumn = c
                         v.ShowEditor()
                         CType(v.ActiveEditor, DevExpress.XtraEditors.ButtonEdit).PerformButtonClick(b.Buttons(0))
@@ -131,12 +131,14 @@ Public Class CreditPlanScreenTests
                 Do Until CBool(GetType(lorlaVia_QuanLyNotification).GetField("mLoad", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)) OrElse Date.Now > until
                     Application.DoEvents()
                 Loop
+                ' the notice made here (other notices of the user may stand before it)
+                Dim row = Enumerable.Range(0, frm.grvDanhSach.RowCount).First(Function(r) CInt(frm.grvDanhSach.GetRowCellValue(r, "ID_thong_bao")) = tb)
                 frm.grvDanhSach.FocusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle
-                frm.grvDanhSach.FocusedRowHandle = 0
+                frm.grvDanhSach.FocusedRowHandle = row
                 Assert.Equal(2, frm.grvDanhSachNguoiNhan.RowCount)
-                press(frm.grvDanhSachNguoiNhan, frm.GridColumn13, frm.btnXoaThongBaoNguoiNhan)
+                press(frm.grvDanhSachNguoiNhan, 0, frm.GridColumn13, frm.btnXoaThongBaoNguoiNhan)
                 Assert.Equal(1, Count("Plan_ThongBao_NguoiNhan WHERE ID_thong_bao = " & tb))
-                press(frm.grvDanhSach, frm.GridColumn8, frm.btnXoaThongBao)
+                press(frm.grvDanhSach, row, frm.GridColumn8, frm.btnXoaThongBao)
             End Using
             Assert.Equal(0, Count("Plan_ThongBao WHERE ID_thong_bao = " & tb) + Count("Plan_ThongBao_NguoiNhan WHERE ID_thong_bao = " & tb))
         Finally
