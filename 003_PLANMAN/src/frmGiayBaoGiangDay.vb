@@ -46,8 +46,8 @@ Public Class frmGiayBaoGiangDay
             ' semester is picked, SelectedIndex is -1 and 0 is passed. The year is passed as its
             ' display text.
             LoadGiaoBaoKeHoachGiangDay(cmbHoc_ky.SelectedIndex + 1, cmbNam_hoc.Text)
-            getGlobalHocKy = cmbHoc_ky.SelectedValue
-            getGlobalNamHoc = cmbNam_hoc.SelectedValue
+            getGlobalHocKy = cmbHoc_ky.SelectedIndex + 1
+            getGlobalNamHoc = cmbNam_hoc.Text
         Catch ex As Exception
             Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

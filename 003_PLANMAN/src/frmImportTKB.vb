@@ -104,7 +104,7 @@ Public Class frmImportTKB
             If r("Loi").ToString() <> "" Then Continue For
             Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, ID_phong, ID_cb, Tu_ngay, Den_ngay, Loai_tiet, Da_xep_lich, isDa_xep_lich, isDa_xep_phong, isDa_xep_gv) " &
                             "VALUES (@ID_lop_tc, @Thu, @Tiet, @So_tiet, @ID_phong, @ID_cb, @Tu_ngay, @Den_ngay, 0, 1, 1, @Co_phong, @Co_gv)",
-                            New SqlParameter("@ID_lop_tc", r("ID_lop_tc")), New SqlParameter("@Thu", r("Thu")), New SqlParameter("@Tiet", r("Tiet")),
+                            New SqlParameter("@ID_lop_tc", r("ID_lop_tc")), New SqlParameter("@Thu", r("Thu") - 2), New SqlParameter("@Tiet", r("Tiet") - 1),
                             New SqlParameter("@So_tiet", r("So_tiet")), New SqlParameter("@ID_phong", r("ID_phong")), New SqlParameter("@ID_cb", r("ID_cb")),
                             New SqlParameter("@Tu_ngay", r("Tu_ngay")), New SqlParameter("@Den_ngay", r("Den_ngay")),
                             New SqlParameter("@Co_phong", Not IsDBNull(r("ID_phong"))), New SqlParameter("@Co_gv", Not IsDBNull(r("ID_cb"))))

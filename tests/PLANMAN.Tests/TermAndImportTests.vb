@@ -1,0 +1,111 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The term kept between screens, the credit timetable screen's imports and "show all", and lecturer ids (GUID text)
+' written into SQL text by the screens.
+<Collection("Program")>
+Public Class TermAndImportTests
+    Private Shared Function Ins(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ' The term and year chosen on the teaching-notice screen are the ones the next screen's term and year lists show.
+    <Fact>
+    Public Sub GiayBaoGiangDay_TheChosenTermAndYearAreShownByTheNextScreen()
+        Dim y = Today.Year - 4
+        Dim idKh = Ins("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & y & "-" & (y + 1) & "')")
+        Dim kept = {"gHocKy", "gNamHoc"}.Select(Function(n) GetType(mdlCommon).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)).ToList()
+        Dim old = kept.Select(Function(f) f.GetValue(Nothing)).ToList()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmGiayBaoGiangDay()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 1
+            End Using
+            Using frm As New frmKeHoachMonChuyenNganh()
+                frm.Show()
+                Assert.Equal("02", frm.cmbHocKy.Text)
+                Assert.Equal(y & "-" & (y + 1), frm.cmbNamHoc.Text)
+            End Using
+        Finally
+            kept(0).SetValue(Nothing, old(0)) : kept(1).SetValue(Nothing, old(1))
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
+    ' Answers the import dialog: picks the file, imports its rows, closes it.
+    Private Shared Function Import(f As Form, file As String) As Boolean
+        Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+        Dim press = Sub(text As String) all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
+        If TypeOf f Is frmImportTKB Then
+            press("Chọn tệp...") : press("Nhập")
+            Return False
+        End If
+        Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        If box Is Nothing Then Return False
+        box.Text = file
+        press("Open")
+        Return True
+    End Function
+
+    ' Each import item of the credit timetable screen (menu 203) reads a sheet row (class, weekday 4, period 2, 2 periods,
+    ' room, lecturer code, dates) into a session of the class on Wednesday, periods 2-3, in the room, with the lecturer.
+    <Fact>
+    Public Sub XepThoiKhoaBieuTinChiVALLALIN_ImportItemsReadTheSheetsSessions()
+        Dim ids = TimetableGridTests.MakePlan(2031)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim gv = Guid.NewGuid().ToString()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'GV-NHAP', N'Giảng viên nhập')")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tkb-h-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            pkg.Workbook.Worksheets.Add("TKB").Cells("A1").LoadFromArrays({New Object() {"Ten_lop_hp", "Thu", "Tiet", "So_tiet", "So_phong", "Ma_cb", "Tu_ngay", "Den_ngay"},
+                                                                          New Object() {"TKB-TC.1", 4, 2, 2, "P-TKB", "GV-NHAP", New Date(2031, 9, 3), New Date(2031, 9, 16)}})
+            pkg.Save()
+        End Using
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = CreditTimetableReportTests.Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f) Import(f, file))
+                frm.mnImportThoiKhoaBieu.PerformClick()
+                frm.cmbImport_TKB.PerformClick()
+                Assert.Equal(2, answer.Seen.Where(Function(s) s.Contains("Đã nhập 1/1 dòng")).Count)
+                Dim rows = Connect.SelectTable("SELECT Thu, Tiet, So_tiet, ID_phong, ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " AND Thu <> 1")
+                Assert.Equal({"2 1 2 " & tc(4) & " " & gv, "2 1 2 " & tc(4) & " " & gv}, rows.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)))
+                frm.btnReload.PerformClick()
+                Dim v = frm.bgrvDanhSach, h = Enumerable.Range(0, v.RowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
+                Assert.Contains("Tiết: 2-3", CStr(v.GetRowCellValue(h, "Thu_2")))
+            End Using
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    ' "Hiển thị tất cả" lists every credit class of the period, also those of the classes the class filter leaves out.
+    <Fact>
+    Public Sub XepThoiKhoaBieuTinChiVALLALIN_ShowAllListsTheClassesOutsideTheFilter()
+        Dim ids = TimetableGridTests.MakePlan(2031)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim lop2 = Ins("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, 0)")
+        Dim ltc2 = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & tc(2) & ", N'TKB-TC.2', N'" & lop2 & "', 2, 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = CreditTimetableReportTests.Open(ids, tc), answer As New TimetableGridTests.Modals()
+                Dim v = frm.bgrvDanhSach
+                Dim shown = Function() Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, "Ten_lop_tc"))).Where(Function(n) n.StartsWith("TKB-TC.")).ToArray()
+                frm.cmbLop.EditValue = CStr(ids(4))
+                Assert.Equal({"TKB-TC.1"}, shown())
+                frm.ckHienThiTatCa.Checked = True
+                Assert.Equal({"TKB-TC.1", "TKB-TC.2"}, shown())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc2)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & lop2)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+End Class
