@@ -40,7 +40,7 @@ Public Class lorlaVia_ChonGiaoVien
             For i As Integer = 0 To dt.Count - 1
                 ' Only rows passing the grid filter, matched by ID_cb, get the new state; hidden
                 ' rows keep theirs.
-                Dim dr() As DataRow = dtFilter.Select("ID_cb = " & dt(i)("ID_cb"))
+                Dim dr() As DataRow = dtFilter.Select("ID_cb = '" & dt(i)("ID_cb") & "'")
                 If dr.Length > 0 Then
                     dt(i)("Chon") = chkAll.Checked
                 End If

@@ -108,4 +108,34 @@ Public Class TermAndImportTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
+    ' "Chọn tất cả" in the lecturer list of the screen's print by lecturer ticks every lecturer (ids are GUID text), and
+    ' Duyệt returns them.
+    <Fact>
+    Public Sub XepThoiKhoaBieuTinChiVALLALIN_PrintByLecturer_ChooseAllTicksEveryLecturer()
+        Dim ids = TimetableGridTests.MakePlan(2031)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim gv = Guid.NewGuid().ToString()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'GV-ALL', N'Giảng viên tất cả')")
+        Dim chosen As DataTable = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = CreditTimetableReportTests.Open(ids, tc), answer As New TimetableGridTests.Modals(
+                Function(f)
+                    Dim list = TryCast(f, lorlaVia_ChonGiaoVien)
+                    If list Is Nothing Then Return False
+                    list.chkAll.Checked = True
+                    list.btnDuyet.PerformClick()
+                    chosen = TryCast(list.Tag, DataTable)
+                    Return True
+                End Function)
+                frm.btnInTheoGiaoVien.PerformClick()
+            End Using
+            Assert.Contains(gv, chosen.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("ID_cb"))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
