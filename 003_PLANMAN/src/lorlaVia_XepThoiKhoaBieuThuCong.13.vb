@@ -141,11 +141,11 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                             ' inserts is added only for the two options checked below, so with the
                             ' update-only option a file row whose ID is not in the table changes
                             ' nothing. The row is still marked as succeeded.
-                            Dim cmd As String = " IF EXISTS(SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID = " & mSukien.ID & " )  BEGIN      UPDATE PLAN_SukiensTinChi_TC SET ID_cb = " & mSukien.ID_cb & " , ID_phong = " & mSukien.ID_phong & " , Tiet = " & mSukien.Tiet & " ,So_tiet = " & mSukien.So_tiet & "  ,Thu = " & mSukien.Thu & "  ,Tu_tuan = " & mSukien.Tu_tuan & " ,Den_tuan = " & mSukien.Den_tuan & "  WHERE ID = " & mSukien.ID & " END "
+                            Dim cmd As String = " IF EXISTS(SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID = " & mSukien.ID & " )  BEGIN      UPDATE PLAN_SukiensTinChi_TC SET ID_cb = '" & mSukien.ID_cb & "' , ID_phong = " & mSukien.ID_phong & " , Tiet = " & mSukien.Tiet & " ,So_tiet = " & mSukien.So_tiet & "  ,Thu = " & mSukien.Thu & "  ,Tu_tuan = " & mSukien.Tu_tuan & " ,Den_tuan = " & mSukien.Den_tuan & "  WHERE ID = " & mSukien.ID & " END "
                             If frmOptions.rdUpdateDaCoChuCoThiInsert.Checked Or frmOptions.rdXoaDiUplaiHet.Checked Then
                                 ' Inserted rows are marked as scheduled (Da_xep_lich = 1), with
                                 ' Loai_tiet 0 and Ca_hoc -1.
-                                cmd &= " ELSE  BEGIN      SET IDENTITY_INSERT PLAN_SukiensTinChi_TC OFF      INSERT INTO PLAN_SukiensTinChi_TC      (ID_lop_tc,Thu,Tiet,ID_phong,So_tiet,Da_xep_lich,ID_cb,Loai_tiet,Tu_tuan,Den_tuan,Ca_hoc)      VALUES      (" & mSukien.ID_lop_tc & " ," & mSukien.Thu & " ," & mSukien.Tiet & " ," & mSukien.ID_phong & "," & mSukien.So_tiet & " ,1," & mSukien.ID_cb & ",0," & mSukien.Tu_tuan & " ," & mSukien.Den_tuan & " ,-1)      SET IDENTITY_INSERT PLAN_SukiensTinChi_TC ON  END"
+                                cmd &= " ELSE  BEGIN      SET IDENTITY_INSERT PLAN_SukiensTinChi_TC OFF      INSERT INTO PLAN_SukiensTinChi_TC      (ID_lop_tc,Thu,Tiet,ID_phong,So_tiet,Da_xep_lich,ID_cb,Loai_tiet,Tu_tuan,Den_tuan,Ca_hoc)      VALUES      (" & mSukien.ID_lop_tc & " ," & mSukien.Thu & " ," & mSukien.Tiet & " ," & mSukien.ID_phong & "," & mSukien.So_tiet & " ,1,'" & mSukien.ID_cb & "',0," & mSukien.Tu_tuan & " ," & mSukien.Den_tuan & " ,-1)      SET IDENTITY_INSERT PLAN_SukiensTinChi_TC ON  END"
                             End If
                             Connect.Execute(cmd)
                             dr("Trang_thai") = "Thành công"

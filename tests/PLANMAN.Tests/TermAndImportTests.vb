@@ -35,18 +35,25 @@ Public Class TermAndImportTests
         End Try
     End Sub
 
-    ' Answers the import dialog: picks the file, imports its rows, closes it.
+    ' Answers the import dialogs: picks the file, imports its rows (updating the sessions it names, adding the others),
+    ' closes the dialog; other dialogs are closed.
     Private Shared Function Import(f As Form, file As String) As Boolean
         Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
         Dim press = Sub(text As String) all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
+        Dim sheet = TryCast(f, frmImport), choice = TryCast(f, lorlaVia_LuaChonPhuongAnUpdateLich)
         If TypeOf f Is frmImportTKB Then
             press("Chọn tệp...") : press("Nhập")
             Return False
+        ElseIf sheet IsNot Nothing Then
+            sheet.btnImport.PerformClick() : sheet.cmbChonFile.SelectedIndex = 0 : sheet.btnDong_bo.PerformClick()
+        ElseIf choice IsNot Nothing Then
+            choice.rdUpdateDaCoChuCoThiInsert.Checked = True : choice.btnDuyet.PerformClick()
+        ElseIf all.OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = "Open") Then
+            all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+            press("Open")
+        Else
+            Return False
         End If
-        Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-        If box Is Nothing Then Return False
-        box.Text = file
-        press("Open")
         Return True
     End Function
 
@@ -133,6 +140,43 @@ Public Class TermAndImportTests
             End Using
             Assert.Contains(gv, chosen.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("ID_cb"))))
         Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    ' The hand-scheduling screen opened by "Xếp lịch" of the credit timetable screen updates the sessions named in a
+    ' sheet and adds the others, with the lecturer of the code given (ids are GUID text).
+    <Fact>
+    Public Sub XepThoiKhoaBieuThuCong_SheetUpdateWritesTheSessionsWithTheirLecturer()
+        Dim ids = TimetableGridTests.MakePlan(2031)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim gv = Guid.NewGuid().ToString()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'GV-XL', N'Giảng viên xếp lịch')")
+        Dim sk = CInt(Connect.ExecuteScalar("SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3)))
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tkb-h-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            pkg.Workbook.Worksheets.Add("TKB").Cells("A1").LoadFromArrays({New Object() {"ID", "ID_lop_tc", "Ma_cb", "So_phong", "Thu", "Tiet", "So_tiet", "Tu_tuan", "Den_tuan"},
+                New Object() {sk, tc(3), "GV-XL", "P-TKB", 4, "2-3", 2, 1, 2}, New Object() {0, tc(3), "GV-XL", "", "CN", "5", 1, 2, 2}})
+            pkg.Save()
+        End Using
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = CreditTimetableReportTests.Open(ids, tc), answer As New TimetableGridTests.Modals(
+                Function(f)
+                    Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieuThuCong)
+                    If x Is Nothing Then Return Import(f, file)
+                    x.btnCapNhatLichTuExcel.PerformClick()
+                    x.Close()
+                    Return True
+                End Function)
+                frm.btnXepList.PerformClick()
+            End Using
+            Dim rows = Connect.SelectTable("SELECT ID, Thu, Tiet, So_tiet, ID_phong, Tu_tuan, Den_tuan, ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY ID")
+            Assert.Equal({sk & " 2 1 2 " & tc(4) & " 1 2 " & gv, "6 4 1 0 2 2 " & gv}, rows.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray.Skip(If(CInt(r(0)) = sk, 0, 1)))))
+        Finally
+            IO.File.Delete(file)
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
             TimetableScreenTests.DropCreditClass(tc)
             TimetableGridTests.DropPlan(ids)
