@@ -389,7 +389,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                             Dim txtQ As String = " IF EXISTS(SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID = " & SuKien.ID & " ) " & 'KIỂM TRA TỒN TẠI ID BẢNG LỊCH
                                            " BEGIN " & 'thì làm trên bảng lịch (!!!KHÔNG SỬ DỤNG XÓA INSERT LẠI VÌ KHÔNG NÊN THAY ĐỔI ID)
                                            "     UPDATE PLAN_SukiensTinChi_TC" &
-                                           " SET ID_cb = " & SuKien.ID_cb & "" & _
+                                           " SET ID_cb = '" & SuKien.ID_cb & "'" & _
                                            " , ID_phong = " & SuKien.ID_phong & "" & _
                                            " , Tiet = " & SuKien.Tiet & "" & _
                                            " ,So_tiet = " & SuKien.So_tiet & " " & _
@@ -413,7 +413,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                                      "     INSERT INTO PLAN_SukiensTinChi_TC " & _
                                      "     (ID_lop_tc,Thu,Tiet,ID_phong,So_tiet,Da_xep_lich,ID_cb,Loai_tiet,Tu_tuan,Den_tuan,Ca_hoc) " & _
                                      "     VALUES " & _
-                                     "     (" & SuKien.ID_lop_tc & " ," & SuKien.Thu & " ," & SuKien.Tiet & " ," & SuKien.ID_phong & "," & SuKien.So_tiet & " ,1," & SuKien.ID_cb & ",0," & SuKien.Tu_tuan & " ," & SuKien.Den_tuan & " ,-1)" & _
+                                     "     (" & SuKien.ID_lop_tc & " ," & SuKien.Thu & " ," & SuKien.Tiet & " ," & SuKien.ID_phong & "," & SuKien.So_tiet & " ,1,'" & SuKien.ID_cb & "',0," & SuKien.Tu_tuan & " ," & SuKien.Den_tuan & " ,-1)" & _
                                      "     SET IDENTITY_INSERT PLAN_SukiensTinChi_TC ON " & _
                                      " END"
                             End If

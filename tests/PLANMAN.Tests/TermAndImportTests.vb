@@ -146,10 +146,12 @@ Public Class TermAndImportTests
         End Try
     End Sub
 
-    ' The hand-scheduling screen opened by "Xếp lịch" of the credit timetable screen updates the sessions named in a
-    ' sheet and adds the others, with the lecturer of the code given (ids are GUID text).
-    <Fact>
-    Public Sub XepThoiKhoaBieuThuCong_SheetUpdateWritesTheSessionsWithTheirLecturer()
+    ' The hand-scheduling screen opened by "Xếp lịch" of the credit timetable screen (its own for ELRETEC) updates the
+    ' sessions named in a sheet and adds the others, with the lecturer of the code given (ids are GUID text).
+    <Theory>
+    <InlineData("")>
+    <InlineData("ELRETEC")>
+    Public Sub XepThoiKhoaBieuThuCong_SheetUpdateWritesTheSessionsWithTheirLecturer(school As String)
         Dim ids = TimetableGridTests.MakePlan(2031)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
         Dim gv = Guid.NewGuid().ToString()
@@ -161,14 +163,16 @@ Public Class TermAndImportTests
                 New Object() {sk, tc(3), "GV-XL", "P-TKB", 4, "2-3", 2, 1, 2}, New Object() {0, tc(3), "GV-XL", "", "CN", "5", 1, 2, 2}})
             pkg.Save()
         End Using
+        Dim code = mdlCommon.gMa_truong
         Try
             Assert.True(Program.SignIn("admin"))
+            mdlCommon.gMa_truong = school
             Using frm = CreditTimetableReportTests.Open(ids, tc), answer As New TimetableGridTests.Modals(
                 Function(f)
-                    Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieuThuCong)
-                    If x Is Nothing Then Return Import(f, file)
-                    x.btnCapNhatLichTuExcel.PerformClick()
-                    x.Close()
+                    Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieuThuCong), y = TryCast(f, frmXepLichThuCong_New_ListVALLALIN)
+                    If x Is Nothing AndAlso y Is Nothing Then Return Import(f, file)
+                    If x IsNot Nothing Then x.btnCapNhatLichTuExcel.PerformClick() Else y.btnCapNhatLichTuExcel.PerformClick()
+                    f.Close()
                     Return True
                 End Function)
                 frm.btnXepList.PerformClick()
@@ -176,6 +180,7 @@ Public Class TermAndImportTests
             Dim rows = Connect.SelectTable("SELECT ID, Thu, Tiet, So_tiet, ID_phong, Tu_tuan, Den_tuan, ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY ID")
             Assert.Equal({sk & " 2 1 2 " & tc(4) & " 1 2 " & gv, "6 4 1 0 2 2 " & gv}, rows.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray.Skip(If(CInt(r(0)) = sk, 0, 1)))))
         Finally
+            mdlCommon.gMa_truong = code
             IO.File.Delete(file)
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
             TimetableScreenTests.DropCreditClass(tc)
