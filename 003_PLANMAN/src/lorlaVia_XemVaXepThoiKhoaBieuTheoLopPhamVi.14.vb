@@ -142,7 +142,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                             ' Rows are matched by the event ID in the sheet. An existing event
                             ' gets all schedule fields overwritten.
                             Dim stt As String = " IF EXISTS(SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID = " & model.ID & " )  BEGIN " &
-                                     "     UPDATE PLAN_SukiensTinChi_TC SET ID_cb = " & model.ID_cb & " , ID_phong = " & model.ID_phong & " , Tiet = " & model.Tiet & " ," &
+                                     "     UPDATE PLAN_SukiensTinChi_TC SET ID_cb = '" & model.ID_cb & "' , ID_phong = " & model.ID_phong & " , Tiet = " & model.Tiet & " ," &
                                      "So_tiet = " & model.So_tiet & "  ,Thu = " & model.Thu & "  ,Tu_tuan = " & model.Tu_tuan & " ,Den_tuan = " & model.Den_tuan & " " &
                                      " WHERE ID = " & model.ID &
                                      " END "
@@ -155,7 +155,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                                      "     INSERT INTO PLAN_SukiensTinChi_TC " &
                                      "     (ID_lop_tc,Thu,Tiet,ID_phong,So_tiet,Da_xep_lich,ID_cb,Loai_tiet,Tu_tuan,Den_tuan,Ca_hoc) " &
                                      "     VALUES " &
-                                     "     (" & model.ID_lop_tc & " ," & model.Thu & " ," & model.Tiet & " ," & model.ID_phong & "," & model.So_tiet & " ,1," & model.ID_cb & ",0," & model.Tu_tuan & " ," & model.Den_tuan & " ,-1) " &
+                                     "     (" & model.ID_lop_tc & " ," & model.Thu & " ," & model.Tiet & " ," & model.ID_phong & "," & model.So_tiet & " ,1,'" & model.ID_cb & "',0," & model.Tu_tuan & " ," & model.Den_tuan & " ,-1) " &
                                      "     SET IDENTITY_INSERT PLAN_SukiensTinChi_TC ON " &
                                      " END"
                             End If

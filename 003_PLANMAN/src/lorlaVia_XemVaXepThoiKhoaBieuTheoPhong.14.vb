@@ -122,7 +122,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                             Dim strQuery As String
                             strQuery = $" IF EXISTS(SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID = {CLng(obj.ID)} ) " &
                                  $" BEGIN" &
-                                 $"      UPDATE PLAN_SukiensTinChi_TC SET ID_cb = {obj.ID_cb} , ID_phong = {obj.ID_phong} , Tiet = {obj.Tiet} ,So_tiet = {obj.So_tiet} " &
+                                 $"      UPDATE PLAN_SukiensTinChi_TC SET ID_cb = '{obj.ID_cb}' , ID_phong = {obj.ID_phong} , Tiet = {obj.Tiet} ,So_tiet = {obj.So_tiet} " &
                                  $" ,Thu = {obj.Thu} " &
                                  $" ,Tu_tuan = {obj.Tu_tuan} ,Den_tuan = {obj.Den_tuan} " &
                                  $" WHERE ID = {CLng(obj.ID)}" &
@@ -137,7 +137,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                   $"      INSERT INTO PLAN_SukiensTinChi_TC" &
                                   $"      (ID_lop_tc,Thu,Tiet,ID_phong,So_tiet,Da_xep_lich,ID_cb,Loai_tiet,Tu_tuan,Den_tuan,Ca_hoc)" &
                                   $"      VALUES" &
-                                  $"      ({CInt(obj.ID_lop_tc)} ,{obj.Thu} ,{obj.Tiet} ,{obj.ID_phong},{obj.So_tiet} ,1,{obj.ID_cb},0,{obj.Tu_tuan} ,{obj.Den_tuan} ,-1)" &
+                                  $"      ({CInt(obj.ID_lop_tc)} ,{obj.Thu} ,{obj.Tiet} ,{obj.ID_phong},{obj.So_tiet} ,1,'{obj.ID_cb}',0,{obj.Tu_tuan} ,{obj.Den_tuan} ,-1)" &
                                   $"      SET IDENTITY_INSERT PLAN_SukiensTinChi_TC ON " &
                                   $" END"
                             End If

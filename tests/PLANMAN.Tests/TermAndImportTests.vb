@@ -146,12 +146,14 @@ Public Class TermAndImportTests
         End Try
     End Sub
 
-    ' The hand-scheduling screen opened by "Xếp lịch" of the credit timetable screen (its own for ELRETEC) updates the
-    ' sessions named in a sheet and adds the others, with the lecturer of the code given (ids are GUID text).
+    ' The scheduling screens opened by the credit timetable screen ("Xếp lịch", its own for ELRETEC; by scope; by room)
+    ' update the sessions named in a sheet and add the others, with the lecturer of the code given (ids are GUID text).
     <Theory>
-    <InlineData("")>
-    <InlineData("ELRETEC")>
-    Public Sub XepThoiKhoaBieuThuCong_SheetUpdateWritesTheSessionsWithTheirLecturer(school As String)
+    <InlineData("btnXepList", "")>
+    <InlineData("btnXepList", "ELRETEC")>
+    <InlineData("btnXepLichTheoPhamVi", "")>
+    <InlineData("btnXepLichTheoPhong", "")>
+    Public Sub XepLich_SheetUpdateWritesTheSessionsWithTheirLecturer(button As String, school As String)
         Dim ids = TimetableGridTests.MakePlan(2031)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
         Dim gv = Guid.NewGuid().ToString()
@@ -169,13 +171,13 @@ Public Class TermAndImportTests
             mdlCommon.gMa_truong = school
             Using frm = CreditTimetableReportTests.Open(ids, tc), answer As New TimetableGridTests.Modals(
                 Function(f)
-                    Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieuThuCong), y = TryCast(f, frmXepLichThuCong_New_ListVALLALIN)
-                    If x Is Nothing AndAlso y Is Nothing Then Return Import(f, file)
-                    If x IsNot Nothing Then x.btnCapNhatLichTuExcel.PerformClick() Else y.btnCapNhatLichTuExcel.PerformClick()
+                    Dim item = f.GetType().GetProperty("btnCapNhatLichTuExcel", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                    If item Is Nothing Then Return Import(f, file)
+                    CType(item.GetValue(f), DevExpress.XtraBars.BarItem).PerformClick()
                     f.Close()
                     Return True
                 End Function)
-                frm.btnXepList.PerformClick()
+                CType(frm.GetType().GetProperty(button, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm), ToolStripItem).PerformClick()
             End Using
             Dim rows = Connect.SelectTable("SELECT ID, Thu, Tiet, So_tiet, ID_phong, Tu_tuan, Den_tuan, ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY ID")
             Assert.Equal({sk & " 2 1 2 " & tc(4) & " 1 2 " & gv, "6 4 1 0 2 2 " & gv}, rows.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray.Skip(If(CInt(r(0)) = sk, 0, 1)))))
