@@ -373,7 +373,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
                                 Me.grvDanhSachSuKien.SetRowCellValue(_RowHandle, "ID_cb", sourceRow("ID_cb"))
                                 Me.grvDanhSachSuKien.SetRowCellValue(_RowHandle, "Ma_cb", sourceRow("Ma_cb"))
                                 Me.grvDanhSachSuKien.SetRowCellValue(_RowHandle, "Ho_ten", sourceRow("Ho_ten"))
-                                ESSConnect.Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = " & sourceRow("ID_cb") & " WHERE ID = " & _ID)
+                                ESSConnect.Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = '" & sourceRow("ID_cb") & "' WHERE ID = " & _ID)
                             End If
                             ' A room is assigned only when the drop lands on the room number
                             ' column.

@@ -189,4 +189,47 @@ Public Class TermAndImportTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
+    ' On the supplementary-course screen (menu) a lecturer dragged from the list onto the lecturer cell of a session is
+    ' assigned to it (ids are GUID text).
+    <Fact>
+    Public Sub LopVaLichBoSungKienThuc_ALecturerDroppedOnASessionIsAssignedToIt()
+        Dim year As Integer = Date.Today.Year + 3
+        Dim idKh = Ins("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
+        Dim ky = Ins("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & year & "-" & (year + 1) & "', 1, '2030-07-01', '2030-07-21', 1, 3)")
+        Dim idMon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KT-M1', N'Môn kéo thả')")
+        Dim monTc = Ins("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & idMon & ", " & ky & ", 2)")
+        Dim lopTc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'KT-M1-01', 0)")
+        Dim sk = Ins("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 0, 0, 2, 1, 3)")
+        Dim gv = Guid.NewGuid().ToString()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'GV-KT', N'Giảng viên kéo thả')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_QuanLyLopVaLichMonBoSungKienThuc(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = year - 1
+                frm.cmbNamHoc.SelectedValue = year
+                frm.luDot.EditValue = ky
+                frm.grvDanhSachLop.FocusedRowHandle = 0
+                frm.grvDanhSachLop.SelectRow(0)
+                Dim teacher = CType(frm.grcGiaoVien.DataSource, DataTable).Select("Ma_cb = 'GV-KT'")(0)
+                Dim host = frm.grcDanhSachSuKien.Controls.OfType(Of DataGridView)().First()
+                Dim hit = Function(p As Point) frm.grvDanhSachSuKien.CalcHitInfo(frm.grcDanhSachSuKien.PointToClient(p))
+                Dim pt = Enumerable.Range(0, host.ColumnCount * host.RowCount).Select(Function(i) host.GetCellDisplayRectangle(i Mod host.ColumnCount, i \ host.ColumnCount, False)).
+                    Select(Function(r) host.PointToScreen(New Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))).First(Function(p) hit(p).RowHandle = 0 AndAlso hit(p).Column?.FieldName = "Ho_ten")
+                GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm.grcDanhSachSuKien,
+                    {New DragEventArgs(New DataObject(teacher), 0, pt.X, pt.Y, DragDropEffects.All, DragDropEffects.Move)})
+                Assert.Equal(CObj("Giảng viên kéo thả"), frm.grvDanhSachSuKien.GetRowCellValue(0, "Ho_ten"))
+            End Using
+            Assert.Equal(CObj(gv), Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID = " & sk))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
 End Class
