@@ -792,7 +792,7 @@ Public Class PlanTests
         Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet) VALUES (" & idKhMon & ", " & plans(0)(2) & ", 6, 6)")
         Try
             Assert.True(Program.SignIn("admin"))
-            mdlCommon.getGlobalHocKy = -1 ' no term kept from another screen (frmGiayBaoGiangDay keeps 0)
+            mdlCommon.getGlobalHocKy = -1 ' no term kept from another screen
             Using frm As New frmSaoChepAllNamCuSangNamMoi()
                 frm.Show()
                 frm.cmbHoc_ky_from.SelectedValue = 1
