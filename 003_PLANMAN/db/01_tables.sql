@@ -800,7 +800,7 @@ GO
 
 CREATE TABLE dbo.[ML_XepTKB_Lan] (
     [ID_xep_tkb] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [ID_cb_pham_vi] NVARCHAR(50),
+    [ID_cb_pham_vi] NVARCHAR(MAX),
     [ID_cb_tao] NVARCHAR(50),
     [Ky_dang_ky] INT,
     [Mo_ta] NVARCHAR(MAX),
