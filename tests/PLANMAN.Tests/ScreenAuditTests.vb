@@ -131,4 +131,119 @@ Public Class ScreenAuditTests
                             "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky & vbCrLf & "DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
         End Try
     End Sub
+    ' An exam period of a term with one subject of two credit classes (XT-01 of class "XT lớp A", XT-02); the period's
+    ' subjects dialog (lorlaVia_ChonDoiTuongThi) opens from the period's grid button "Gán môn" of lorlaVia_DotThiTheoKy.
+    Private Shared Function NewExamTerm() As Integer()
+        Dim namHoc = Year & "-" & (Year + 1)
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (2, N'" & namHoc & "', 1)")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop) VALUES (N'XT lớp A')")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990211, N'XT-M', N'Môn đối tượng thi')")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (990211, " & ky & ", 3)")
+        Dim tc1 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops) VALUES (" & montc & ", N'XT-01', N'" & lop & "')")
+        Dim tc2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & montc & ", N'XT-02')")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & tc1 & ", 2, 1, 3, '" & Year & "-09-01', '" & Year & "-12-18')")
+        Assert.True(Program.SignIn("admin"))
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi, ID_cb_tao) VALUES (2, N'" & namHoc & "', N'1', 1, N'" & CStr(mdlCommon.gobjUser.UserID) & "')")
+        Return {ky, lop, montc, tc1, tc2, dot}
+    End Function
+
+    Private Shared Sub DropExamTerm(ids As Integer())
+        Connect.Execute("DELETE FROM TCT_DsDoiTuongDuThi WHERE ID_dot_thi = " & ids(5) & vbCrLf & "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & ids(5) & vbCrLf &
+                        "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & ids(5) & vbCrLf & "DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (" & ids(3) & ", " & ids(4) & ")" & vbCrLf &
+                        "DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & ids(2) & vbCrLf & "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & ids(2) & vbCrLf &
+                        "DELETE FROM dmMonHoc WHERE ID_mon = 990211" & vbCrLf & "DELETE FROM STU_Lop WHERE ID_lop = " & ids(1) & vbCrLf &
+                        "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ids(0))
+    End Sub
+
+    Private Shared Sub OpenExamSubjects(ids As Integer(), answer As String, work As Action(Of lorlaVia_ChonDoiTuongThi))
+        Using frm As New lorlaVia_DotThiTheoKy()
+            frm.Show()
+            frm.luHocKy.EditValue = 2
+            frm.luNamHoc.EditValue = Year
+            frm.grvDanhSach.FocusedRowHandle = RowOf(frm.grvDanhSach, "ID_dot_thi", ids(5))
+            DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSach, frm.GridColumn7), answer, Sub(d As lorlaVia_ChonDoiTuongThi) work(d))
+        End Using
+    End Sub
+
+    Private Shared Function ClassesInPeriod(dot As Integer) As String
+        Return String.Join(" ", Connect.SelectTable("SELECT b.Ten_lop_hp FROM TCT_DotThi_Mon a JOIN PLAN_LopTinChi_TC b ON a.ID_lop_tc = b.ID_lop_tc WHERE a.ID_dot_thi = " & dot & " ORDER BY b.Ten_lop_hp").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+    End Function
+
+    <Fact>
+    Public Sub ChonDoiTuongThi_AddsTheTickedCreditClasses_AndDeletesTheTickedOnes()
+        Dim ids = NewExamTerm()
+        Try
+            OpenExamSubjects(ids, "Yes",
+                Sub(d)
+                    Dim cand = d.grvDanhSachChon, chosen = d.grvDanhSach
+                    d.btnChonDanhSachChon.PerformClick()
+                    d.btnBoChonNhieu.PerformClick()
+                    cand.SetRowCellValue(RowOf(cand, "Ten_lop_hp", "XT-02"), "Chon", True)
+                    d.btnThemNhieu.PerformClick()
+                    Assert.Equal("XT-02", ClassesInPeriod(ids(5)))
+                    d.btnChonDanhSachChon.PerformClick()
+                    d.btnThemNhieu.PerformClick()
+                    Assert.Equal("XT-01 XT-02", ClassesInPeriod(ids(5)))
+                    d.btnChonDanhSach.PerformClick()
+                    d.btnBoChonDanhSach.PerformClick()
+                    chosen.SetRowCellValue(RowOf(chosen, "Ten_lop_hp", "XT-01"), "Chon", True)
+                    d.btnXoaNhieu.PerformClick()
+                    Assert.Equal("XT-02", ClassesInPeriod(ids(5)))
+                    d.btnChonDanhSach.PerformClick()
+                    d.btnXoaNhieu.PerformClick()
+                    Assert.Equal("", ClassesInPeriod(ids(5)))
+                End Sub)
+        Finally
+            DropExamTerm(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChonDoiTuongThi_ShowsTheTickedClassesLastDayAndClasses_OnBothLists()
+        Dim ids = NewExamTerm()
+        Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, ID_lop_tc, So_tin_chi) VALUES (" & ids(5) & ", 990211, " & ids(4) & ", 3)" & vbCrLf &
+                        "UPDATE PLAN_LopTinChi_TC SET ID_lops = N'" & ids(1) & "' WHERE ID_lop_tc = " & ids(4) & vbCrLf &
+                        "INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & ids(4) & ", 3, 1, 3, '" & Year & "-09-01', '" & Year & "-12-18')")
+        Try
+            OpenExamSubjects(ids, "OK",
+                Sub(d)
+                    For Each v In {d.grvDanhSachChon, d.grvDanhSach}
+                        Dim h = RowOf(v, "ID_lop_tc", If(v Is d.grvDanhSach, ids(4), ids(3)))
+                        v.SetRowCellValue(h, "Chon", True)
+                        If v Is d.grvDanhSach Then d.btnLoadNgayKetThuc_.PerformClick() Else d.btnLoadNgayKetThuc.PerformClick()
+                        Assert.Equal(New Date(Year, 12, 18), CDate(v.GetRowCellValue(h, "Ngay_ket_thuc")))
+                        If v Is d.grvDanhSach Then d.btnLoadPhamViLop_.PerformClick() Else d.btnLoadPhamViLop.PerformClick()
+                        Assert.Equal("XT lớp A", v.GetRowCellValue(h, "Ngay_ket_thuc"))
+                    Next
+                End Sub)
+        Finally
+            DropExamTerm(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChonDoiTuongThi_AddsAnApprovedSubjectOfAnotherSource_AndDeletesIt()
+        Dim ids = NewExamTerm()
+        Connect.Execute("INSERT INTO TCT_DsDoiTuongDuThi (ID_dot_thi, ID_mon, ID_lop_tc, ID_sv, Duyet, So_tin_chi) VALUES (" & ids(5) & ", 990211, " & ids(4) & ", N'sv-xt-1', 1, 3), (" & ids(5) & ", 990211, " & ids(4) & ", N'sv-xt-2', 1, 3)")
+        Dim click = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            OpenExamSubjects(ids, "Yes",
+                Sub(d)
+                    d.TabPane1.SelectedPage = d.tabDoiTuongKhac
+                    click.Invoke(d.TabPane1, {EventArgs.Empty})
+                    Dim offered = d.grvDanhSachMonChon
+                    offered.FocusedRowHandle = RowOf(offered, "ID_lop_tc", ids(4))
+                    Assert.Equal(2, CInt(offered.GetFocusedRowCellValue("So_luong")))
+                    CatalogueScreenTests.PressCell(offered, d.GridColumn61)
+                    Assert.Equal("1:XT-02", String.Join(";", Connect.SelectTable("SELECT a.ID_nguon_du_lieu, b.Ten_lop_hp FROM TCT_DotThi_Mon a JOIN PLAN_LopTinChi_TC b ON a.ID_lop_tc = b.ID_lop_tc WHERE a.ID_dot_thi = " & ids(5)).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+                    Dim inPeriod = d.grvDanhSachMon
+                    inPeriod.FocusedRowHandle = RowOf(inPeriod, "ID_lop_tc", ids(4))
+                    CatalogueScreenTests.PressCell(inPeriod, d.GridColumn55)
+                    Assert.Equal("", ClassesInPeriod(ids(5)))
+                    Assert.Equal(ids(4), offered.GetRowCellValue(RowOf(offered, "ID_lop_tc", ids(4)), "ID_lop_tc"))
+                End Sub)
+        Finally
+            DropExamTerm(ids)
+        End Try
+    End Sub
 End Class
