@@ -246,4 +246,81 @@ Public Class ScreenAuditTests
             DropExamTerm(ids)
         End Try
     End Sub
+    ' Three students of a class (AU-SV1..3) for the exam-room screens.
+    Private Shared Function NewStudents() As Integer
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop) VALUES (N'AU-LOP')")
+        For i As Integer = 1 To 3
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'00000000-0000-0000-0000-0000000000a" & i & "', N'AU-SV" & i & "', N'Sinh viên " & i & "')" & vbCrLf &
+                            "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'00000000-0000-0000-0000-0000000000a" & i & "', " & lop & ", 0)")
+        Next
+        Return lop
+    End Function
+
+    Private Shared Sub DropStudents(lop As Integer)
+        Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & lop & vbCrLf & "DELETE FROM STU_HoSoSinhVien WHERE Ma_sv LIKE N'AU-SV%'" & vbCrLf & "DELETE FROM STU_Lop WHERE ID_lop = " & lop)
+    End Sub
+
+    ' Manual division of a room (from lorlaVia_ChiaSoLuongPhong's btnChiaThuCong): the typed numbers and notes are saved,
+    ' a room like the first is added and the chosen room deleted with its students.
+    <Fact>
+    Public Sub ChiaSinhVienThuCong_SavesTheTypedNumbersAndNotes_AddsARoom_AndDeletesTheChosenOne()
+        Dim lop = NewStudents()
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi) VALUES (2, N'" & Year & "-" & (Year + 1) & "', N'1', 1)")
+        Dim room = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so, So_tiet) VALUES (" & dot & ", N'990221', 0, 0, N'P 1', 3, 2)")
+        Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv, SBD, ID_loai_doi_tuong_thi) VALUES (" & room & ", N'00000000-0000-0000-0000-0000000000a1', N'001', 0), (" & room & ", N'00000000-0000-0000-0000-0000000000a2', N'002', 0)")
+        Dim rooms = Function() String.Join(";", Connect.SelectTable("SELECT p.Ten_phong, p.Si_so, p.So_tiet, (SELECT COUNT(*) FROM TCT_DotThi_ThiSinh t WHERE t.ID_dot_thi_phong = p.ID_dot_thi_phong) FROM TCT_DotThi_Phong p WHERE p.ID_dot_thi = " & dot & " ORDER BY p.Ten_phong").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "/" & r(1) & "/" & r(2) & ":" & r(3)))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ChiaSinhVienThuCong(room, dot, 990221, 0, 0), answer As New Dialogs("Yes")
+                frm.Show()
+                Dim v = frm.grvDanhSach
+                v.SetRowCellValue(RowOf(v, "Ma_sv", "AU-SV2"), "SBD", "007")
+                v.SetRowCellValue(RowOf(v, "Ma_sv", "AU-SV2"), "Ghi_chu", "Muộn")
+                frm.btnCapNhatThongTin.PerformClick()
+                Assert.Equal("001:;007:Muộn", String.Join(";", Connect.SelectTable("SELECT SBD, Ghi_chu FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & room & " ORDER BY SBD").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+                frm.btnThemPhong.PerformClick()
+                Assert.Equal("P 1/3/2:2;P 2/3/2:0", rooms())
+                frm.cmbID_phong.SetEditValue(room)
+                frm.btnXoaPhong.PerformClick()
+                Assert.Equal("P 2/3/2:0", rooms())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (SELECT ID_dot_thi_phong FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & ")" & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot)
+            DropStudents(lop)
+        End Try
+    End Sub
+
+    ' Grade-improvement resits of a subject in an exam period (from lorlaVia_ChiaSoLuongPhong's grid button): a ticked
+    ' candidate is registered, approved and removed.
+    <Fact>
+    Public Sub DanhSachSinhVienCaiThien_RegistersApprovesAndRemovesATickedCandidate()
+        Dim lop = NewStudents()
+        Dim namHoc = Year & "-" & (Year + 1)
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi) VALUES (2, N'" & namHoc & "', N'1', 1)")
+        Dim thi = NewId("INSERT INTO MARK_TochucThi_TC (ID_dot_thi, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & dot & ", 990231, 2, N'" & namHoc & "')")
+        Connect.Execute("INSERT INTO MARK_TochucThiChiTiet_TC (ID_thi, ID_sv) VALUES (" & thi & ", N'00000000-0000-0000-0000-0000000000a1'), (" & thi & ", N'00000000-0000-0000-0000-0000000000a2')")
+        Dim resits = Function() String.Join(";", Connect.SelectTable("SELECT s.Ma_sv, r.Lan_thi, r.Duyet FROM MARK_ToChucThiDangKyCaiThienDiem r JOIN STU_HoSoSinhVien s ON s.ID_sv = r.ID_sv WHERE r.ID_mon = 990231 AND r.Nam_hoc = N'" & namHoc & "'").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1) & ":" & CBool(r(2))))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhSachSinhVienCaiThien(dot, 990231, 2, namHoc), answer As New Dialogs()
+                frm.Show()
+                frm.grvDanhSach.SetRowCellValue(RowOf(frm.grvDanhSach, "Ma_sv", "AU-SV2"), "Chon", True)
+                frm.cmdThem.PerformClick()
+                Assert.Equal("AU-SV2:1:False", resits())
+                Assert.Equal("AU-SV1", String.Join(" ", Enumerable.Range(0, frm.grvDanhSach.RowCount).Select(Function(h) frm.grvDanhSach.GetRowCellValue(h, "Ma_sv")).OfType(Of String)()))
+                Dim chosen = frm.grvDanhSachChon
+                chosen.SetRowCellValue(RowOf(chosen, "Ma_sv", "AU-SV2"), "Chon", True)
+                frm.cmdCapNhat.PerformClick()
+                Assert.Equal("AU-SV2:1:True", resits())
+                chosen.SetRowCellValue(RowOf(chosen, "Ma_sv", "AU-SV2"), "Chon", True)
+                frm.cmdXoa.PerformClick()
+                Assert.Equal("", resits())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM MARK_ToChucThiDangKyCaiThienDiem WHERE ID_mon = 990231" & vbCrLf & "DELETE FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & thi & vbCrLf &
+                            "DELETE FROM MARK_TochucThi_TC WHERE ID_thi = " & thi & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot)
+            DropStudents(lop)
+        End Try
+    End Sub
 End Class
