@@ -323,4 +323,85 @@ Public Class ScreenAuditTests
             DropStudents(lop)
         End Try
     End Sub
+    ' A year plan of six weeks from 1 September (ids: plan, week 1..6), a class, a term (Hoc_ky 1, from week 2) and a
+    ' credit class of that class in the term with one event, both in weeks 2-3.
+    Private Shared Function NewWeekPlan() As Integer()
+        Dim namHoc = Year & "-" & (Year + 1)
+        Dim kh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim ids As New List(Of Integer) From {kh}
+        For w As Integer = 1 To 6
+            Dim d = New Date(Year, 9, 1).AddDays(7 * (w - 1))
+            ids.Add(NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", " & w & ", '" & d.ToString("yyyy-MM-dd") & "', '" & d.AddDays(6).ToString("yyyy-MM-dd") & "')"))
+        Next
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop) VALUES (N'DT-LOP')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan) VALUES (1, N'" & namHoc & "', 1, 2)")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990241, N'DT-M', N'Môn dịch tuần')")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (990241, " & ky & ", 3)")
+        Dim tc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, Tu_tuan, Den_tuan) VALUES (" & montc & ", N'DT-01', N'" & lop & "', 2, 3)")
+        Dim sk = NewId("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, ID_phong, ID_loai_doi_tuong, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay) VALUES (" & tc & ", 2, 0, 3, 0, 0, 2, 3, '" & Year & "-09-08', '" & Year & "-09-21')")
+        ids.AddRange({lop, ky, montc, tc, sk})
+        Return ids.ToArray()
+    End Function
+
+    Private Shared Sub DropWeekPlan(ids As Integer())
+        Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & ids(7) & vbCrLf & "DELETE FROM PLAN_SukiensTinChi_TC WHERE ID = " & ids(11) & vbCrLf &
+                        "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ids(10) & vbCrLf & "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & ids(9) & vbCrLf &
+                        "DELETE FROM dmMonHoc WHERE ID_mon = 990241" & vbCrLf & "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ids(8) & vbCrLf &
+                        "DELETE FROM STU_Lop WHERE ID_lop = " & ids(7) & vbCrLf & "DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & Year & "-" & (Year + 1) & "'" & vbCrLf &
+                        "DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & ids(0) & vbCrLf & "DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & ids(0))
+    End Sub
+
+    Private Shared Function Weeks(table As String, key As String, id As Integer) As String
+        Dim r = Connect.SelectTable("SELECT Tu_tuan, Den_tuan, Tu_ngay, Den_ngay FROM " & table & " WHERE " & key & " = " & id).Rows(0)
+        Return r(0) & "-" & r(1) & " " & CDate(r(2)).ToString("MM-dd") & "/" & CDate(r(3)).ToString("MM-dd")
+    End Function
+
+    ' Week shift of the term plan's classes (from frmKeHoachMonChiTietList_New's "Dịch chuyển tuần cho lớp hành chính").
+    <Fact>
+    Public Sub DichChuyenTuan_ShiftsTheClassesWeeksCreditClassesAndEvents()
+        Dim ids = NewWeekPlan()
+        Dim kl = NewId("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan) VALUES (" & ids(7) & ", " & ids(2) & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DichChuyenTuan(ids(8), CStr(ids(7)), "DT-LOP"), answer As New Dialogs()
+                frm.Show()
+                Assert.Equal(2D, frm.Tu_tuan_old.Value)
+                frm.Tu_tuan_new.Value = 4
+                frm.btnChuyen.PerformClick()
+            End Using
+            Assert.Equal(ids(4), CInt(Connect.ExecuteScalar("SELECT ID_kh_tuan FROM PLAN_KeHoachLop WHERE ID_kh_lop = " & kl)))
+            Assert.Equal("4-5 09-22/10-05", Weeks("PLAN_LopTinChi_TC", "ID_lop_tc", ids(10)))
+            Assert.Equal("4-5 09-22/10-05", Weeks("PLAN_SukiensTinChi_TC", "ID", ids(11)))
+        Finally
+            DropWeekPlan(ids)
+        End Try
+    End Sub
+
+    ' Scan of the year plan's teaching weeks (from frmLapKeHoachNamList_New's btnChuanHoaDichChuyenTuan): an event
+    ' off its class's teaching block is shown moved and saved there.
+    <Fact>
+    Public Sub DichChuyenTuanTheoKeHoachNam_MovesAnEventOntoItsClassesTeachingWeeks()
+        Dim ids = NewWeekPlan()
+        Dim ownType = Connect.SelectTable("SELECT * FROM dmLoaiKeHoach WHERE ID_loai_ke_hoach = 1").Rows.Count = 0
+        If ownType Then Connect.Execute("SET IDENTITY_INSERT dmLoaiKeHoach ON" & vbCrLf & "INSERT INTO dmLoaiKeHoach (ID_loai_ke_hoach) VALUES (1)" & vbCrLf & "SET IDENTITY_INSERT dmLoaiKeHoach OFF")
+        Dim kyHieu = NewId("INSERT INTO dmKeHoachKyHieu (Ky_hieu, Ten_ky_hieu, ID_loai_ke_hoach) VALUES (N'DT', N'Học dịch tuần', 1)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & Year & "-" & (Year + 1) & "', 1, 6)" & vbCrLf &
+                        "INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & ids(7) & ", " & ids(5) & ", " & kyHieu & "), (" & ids(7) & ", " & ids(6) & ", " & kyHieu & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DichChuyenTuanTheoKeHoachNam(ids(0), CStr(ids(7))), answer As New Dialogs()
+                frm.Show()
+                frm.luDot.EditValue = ids(8)
+                frm.btnTai.PerformClick()
+                Dim v = frm.grvDanhSach
+                Assert.Equal("Đã dịch 5 6", v.GetRowCellValue(0, "Ghi_chu_quet") & " " & v.GetRowCellValue(0, "Tu_tuan_new") & " " & v.GetRowCellValue(0, "Den_tuan_new"))
+                frm.btnLuu.PerformClick()
+            End Using
+            Assert.Equal("5-6 09-29/10-12", Weeks("PLAN_SukiensTinChi_TC", "ID", ids(11)))
+        Finally
+            Connect.Execute("DELETE FROM dmKeHoachKyHieu WHERE ID_ky_hieu = " & kyHieu)
+            If ownType Then Connect.Execute("DELETE FROM dmLoaiKeHoach WHERE ID_loai_ke_hoach = 1")
+            DropWeekPlan(ids)
+        End Try
+    End Sub
 End Class
