@@ -404,4 +404,31 @@ Public Class ScreenAuditTests
             DropWeekPlan(ids)
         End Try
     End Sub
+    ' The class picker of the term plan (lorlaVia_ChonLops, from frmKeHoachMonChiTietList_New's automatic subject choice):
+    ' a chosen class left ticked is taken out of the choice, an unticked one stays.
+    <Fact>
+    Public Sub ChonLops_RemovesTheTickedChosenClass()
+        Dim lops = {NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'CL-A', 0)"), NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'CL-B', 0)")}
+        Dim names = Function(g As DevExpress.XtraGrid.GridControl) String.Join(" ", CType(g.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Ten_lop"))).Where(Function(n) n.StartsWith("CL-")))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ChonLops("0", String.Join(",", lops))
+                frm.Show()
+                For Each r As DataRow In CType(frm.grcDanhSachLop.DataSource, DataTable).Rows
+                    r("Chon") = True
+                Next
+                frm.btnAdd.PerformClick()
+                Assert.Equal("CL-A CL-B", names(frm.grcDanhSachLopChon))
+                CType(frm.grcDanhSachLopChon.DataSource, DataTable).Select("ID_lop = " & lops(1))(0)("Chon") = False
+                frm.btnRemove.PerformClick()
+                Assert.Equal("CL-B", names(frm.grcDanhSachLopChon))
+                Assert.Equal("CL-A", names(frm.grcDanhSachLop))
+                frm.btnLuu.PerformClick()
+                Assert.Equal("0," & lops(1), frm.ID_lops)
+                Assert.True(CBool(frm.Tag))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+        End Try
+    End Sub
 End Class
