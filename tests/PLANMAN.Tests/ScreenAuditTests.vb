@@ -431,4 +431,47 @@ Public Class ScreenAuditTests
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
         End Try
     End Sub
+    ' Planned invigilators (menu lorlaVia_GanCanBoCoiThiDuKien): after reloading, a unit's slot row gets one more slot
+    ' (grid Thêm) and loses one (grid Xoá).
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_AddsAndDeletesAUnitsInvigilatorSlot()
+        Dim dv = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ten_dv, ID_dv_cha) VALUES (N'Đơn vị slot', 0)")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (94, N'Ca slot')" & vbCrLf & "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (95, 94, N'9 giờ 00')")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & Year & "-" & (Year + 1) & "', N'1', '" & Year & "-12-01', '" & Year & "-12-20')")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ten_mon) VALUES (990251, N'Môn slot')" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", 990251, 1, 0)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", N'990251', 1, 0)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990251', 1, 0, '" & Year & "-12-10', 95)")
+        Dim slots = Function() CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet c JOIN TCT_DotThi_CanBoCoiThiDuKienDonVi d ON d.ID_gan_du_kien = c.ID_gan_du_kien WHERE d.ID_dv = " & dv))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien(), answer As New Dialogs()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = dot
+                Dim shift = Enumerable.Range(0, frm.grvDanhSach.RowCount).First(Function(h) Val(frm.grvDanhSach.GetRowCellValue(h, "ID_gan_cb")) > 0)
+                frm.grvDanhSach.FocusedRowHandle = shift
+                frm.grvDanhSach.SetRowCellValue(shift, "DK." & dv, 1)
+                Assert.Equal(1, slots())
+                frm.btnTai.PerformClick()
+                frm.TabPane1.SelectedPage = frm.tabPhanCanBoCoiThi
+                Dim v = frm.grvDanhSachKhaiBao
+                v.FocusedRowHandle = RowOf(v, "ID_dv", dv)
+                CatalogueScreenTests.PressCell(v, frm.GridColumn7)
+                Assert.Equal(2, slots())
+                frm.btnTai.PerformClick()
+                Assert.Equal(2, Enumerable.Range(0, v.RowCount).Count(Function(h) Equals(v.GetRowCellValue(h, "ID_dv"), dv)))
+                v.FocusedRowHandle = RowOf(v, "ID_dv", dv)
+                CatalogueScreenTests.PressCell(v, frm.GridColumn12)
+                Assert.Equal(1, slots())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet WHERE ID_gan_du_kien IN (SELECT ID_gan_du_kien FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & ")" & vbCrLf &
+                            "DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & vbCrLf & "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon = 990251" & vbCrLf & "DELETE FROM dmGioThi WHERE Tiet = 95" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 94" & vbCrLf & "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
+        End Try
+    End Sub
 End Class
