@@ -474,4 +474,51 @@ Public Class ScreenAuditTests
                             "DELETE FROM dmMonHoc WHERE ID_mon = 990251" & vbCrLf & "DELETE FROM dmGioThi WHERE Tiet = 95" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 94" & vbCrLf & "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv = " & dv)
         End Try
     End Sub
+    ' Checked automatic registration of the ticked credit class (frmMoLopVaPhanPhong): a student of the class who is not
+    ' studying is listed in lorlaVia_DanhSachImportWarning; ticked there and confirmed (btnDuyet), he is registered too.
+    <Fact>
+    Public Sub DanhSachImportWarning_RegistersTheTickedWarnedStudent()
+        Dim ids = TimetableGridTests.MakePlan(2092)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim own = {0, 1}.Where(Function(t) Connect.SelectTable("SELECT * FROM dmTrangThaiHoc WHERE ID_tt = " & t).Rows.Count = 0).ToArray()
+        For Each t In own
+            Connect.Execute("INSERT INTO dmTrangThaiHoc (ID_tt, Trang_thai) VALUES (" & t & ", N'Trạng thái " & t & "')")
+        Next
+        For i As Integer = 1 To 2
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'00000000-0000-0000-0000-0000000000b" & i & "', N'IW-SV" & i & "', N'Sinh viên " & i & "')" & vbCrLf &
+                            "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'00000000-0000-0000-0000-0000000000b" & i & "', " & ids(4) & ", " & (i - 1) & ")")
+        Next
+        Dim warned As New List(Of String)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim w = TryCast(f, lorlaVia_DanhSachImportWarning)
+                                                              If w Is Nothing Then Return False
+                                                              Dim v = w.grvDanhSach
+                                                              warned.AddRange(Enumerable.Range(0, v.RowCount).Select(Function(h) CStr(v.GetRowCellValue(h, "Ma_sv"))).Where(Function(m) m IsNot Nothing))
+                                                              v.SetRowCellValue(RowOf(v, "Ma_sv", "IW-SV2"), "Chon", True)
+                                                              w.btnDuyet.PerformClick()
+                                                              Return True
+                                                          End Function), frm As New frmMoLopVaPhanPhong()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = 2092
+                frm.cmbHocKy.SelectedValue = 1
+                frm.luDot.EditValue = tc(0)
+                frm.btnReload.PerformClick()
+                Dim v = frm.bgrvDanhSach
+                v.SetRowCellValue(Enumerable.Range(0, v.DataRowCount).Single(Function(h) CInt(v.GetRowCellValue(h, "ID_lop_tc")) = tc(3)), "Chon", True)
+                frm.btnDangKyTuDongChoSinhVienCoKiemDuyet.PerformClick()
+            End Using
+            Assert.Equal({"IW-SV2"}, warned)
+            Assert.Equal("IW-SV1:True IW-SV2:True", String.Join(" ", Connect.SelectTable("SELECT s.Ma_sv, d.Duyet FROM STU_DanhSachLopTinChi d JOIN STU_HoSoSinhVien s ON s.ID_sv = d.ID_sv WHERE d.ID_lop_tc = " & tc(3) & " ORDER BY s.Ma_sv").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & CBool(r(1)))))
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & tc(3) & vbCrLf & "DELETE FROM STU_DanhSach WHERE ID_lop = " & ids(4) & vbCrLf &
+                            "DELETE FROM STU_HoSoSinhVien WHERE Ma_sv LIKE N'IW-SV%'")
+            For Each t In own
+                Connect.Execute("DELETE FROM dmTrangThaiHoc WHERE ID_tt = " & t)
+            Next
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
