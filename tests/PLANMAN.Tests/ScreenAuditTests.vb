@@ -521,4 +521,47 @@ Public Class ScreenAuditTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    ' Moving ticked students to another credit class of the subject (the class window of frmXepThoiKhoaBieu_DonGian,
+    ' "Chuyển lớp"): the class picked in lorlaVia_ChonLopTinChi (btnChon) receives the registration.
+    <Fact>
+    Public Sub ChonLopTinChi_MovesTheTickedStudentToThePickedClass()
+        Dim ids = TimetableGridTests.MakePlan(2093)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim tc2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt, So_sv_max) VALUES (" & tc(2) & ", N'TKB-TC.2', N'" & ids(4) & "', 2, 0, 0, 0, 10)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (" & tc2 & ", 3, 5, 3, 1, 2, 2093, 2093, '2093-09-06', '2093-09-13')" & vbCrLf &
+                        "INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'00000000-0000-0000-0000-0000000000c1', N'CL-SV1', N'Sinh viên chuyển')" & vbCrLf &
+                        "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'00000000-0000-0000-0000-0000000000c1', " & ids(4) & ", 0)" & vbCrLf &
+                        "INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'00000000-0000-0000-0000-0000000000c1', " & tc(3) & ", 1, 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim c = TryCast(f, lorlaVia_ChonLopTinChi)
+                                                              If c IsNot Nothing Then
+                                                                  Dim h = Enumerable.Range(0, c.GridView1.RowCount).Where(Function(r) Equals(c.GridView1.GetRowCellValue(r, "ID_lop_tc"), tc2)).DefaultIfEmpty(-1).First()
+                                                                  If h < 0 Then Return False
+                                                                  c.GridView1.SetRowCellValue(h, "Chon", True)
+                                                                  c.btnChon.PerformClick()
+                                                                  Return True
+                                                              End If
+                                                              ' the question which classes to offer: 2, the subject's classes in the period
+                                                              Dim ok = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK")
+                                                              If ok Is Nothing OrElse Not f.Controls.OfType(Of TextBox)().Any() Then Return False
+                                                              f.Controls.OfType(Of TextBox)().First().Text = "2"
+                                                              ok.PerformClick()
+                                                              Return True
+                                                          End Function),
+                  frm As New frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien(tc(0), tc(2), tc(3), "TKB-TC.1")
+                frm.Show()
+                frm.grvDanhSach.SetRowCellValue(RowOf(frm.grvDanhSach, "Ma_sv", "CL-SV1"), "Chon", True)
+                frm.mnChuyenLop.PerformClick()
+            End Using
+            Assert.Equal(tc2, CInt(Connect.ExecuteScalar("SELECT ID_lop_tc FROM STU_DanhSachLopTinChi WHERE ID_sv = N'00000000-0000-0000-0000-0000000000c1'")))
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'00000000-0000-0000-0000-0000000000c1'" & vbCrLf & "DELETE FROM STU_DanhSach WHERE ID_sv = N'00000000-0000-0000-0000-0000000000c1'" & vbCrLf &
+                            "DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'00000000-0000-0000-0000-0000000000c1'" & vbCrLf & "DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc2 & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc2)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
