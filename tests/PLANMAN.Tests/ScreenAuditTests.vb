@@ -564,4 +564,35 @@ Public Class ScreenAuditTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    ' Exam slot symbols (lorlaVia_DanhMucKyHieuGioThi, from lorlaVia_DanhMucGioThi's btnCaiDatKyHieu): a symbol is edited
+    ' (grid Sửa) and deleted (grid Xoá).
+    <Fact>
+    Public Sub DanhMucKyHieuGioThi_EditsAndDeletesASymbol()
+        Dim id = NewId("INSERT INTO TCT_KyHieuGioThi (Ky_hieu, Tu_tiet, Den_tiet, So_tiet) VALUES (N'KS-1', 0, 1, 2)")
+        Dim symbol = Function() String.Join(";", Connect.SelectTable("SELECT Ky_hieu, Tu_tiet, Den_tiet, So_tiet FROM TCT_KyHieuGioThi WHERE ID = " & id).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioThi()
+                frm.Show()
+                DirectoryScreenTests.Steps(Sub() frm.btnCaiDatKyHieu.PerformClick(), "Yes",
+                    Sub(s As lorlaVia_DanhMucKyHieuGioThi)
+                        s.grvDanhSach.FocusedRowHandle = RowOf(s.grvDanhSach, "ID", id)
+                        CatalogueScreenTests.PressCell(s.grvDanhSach, s.GridColumn7)
+                        Assert.Equal("KS-2 1 4 4", symbol())
+                        s.grvDanhSach.FocusedRowHandle = RowOf(s.grvDanhSach, "ID", id)
+                        CatalogueScreenTests.PressCell(s.grvDanhSach, s.GridColumn8)
+                        Assert.Equal("", symbol())
+                    End Sub,
+                    Sub(d As lorlaVia_DanhMucKyHieuGioThi_Item)
+                        Assert.Equal("KS-1", d.txtKy_hieu.Text)
+                        d.nrTuTiet.Value = 2
+                        d.nrDenTiet.Value = 5
+                        d.txtKy_hieu.Text = "KS-2"
+                        d.btnLuu.PerformClick()
+                    End Sub)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM TCT_KyHieuGioThi WHERE ID = " & id)
+        End Try
+    End Sub
 End Class
