@@ -595,4 +595,39 @@ Public Class ScreenAuditTests
             Connect.Execute("DELETE FROM TCT_KyHieuGioThi WHERE ID = " & id)
         End Try
     End Sub
+    ' A lecturer's room scope (lorlaVia_ThamSoGiaoViens' grid button "Phạm vi phòng" opens lorlaVia_ChonPhongHocs): a room
+    ' dragged from the catalogue onto the chosen list and confirmed (btnDuyet) joins the lecturer's rooms.
+    <Fact>
+    Public Sub ChonPhongHocs_AddsTheDroppedRoomToTheLecturersRooms()
+        Dim cs = NewId("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'CS-PV')")
+        Dim nha = NewId("INSERT INTO dmToaNha (ID_co_so, Ten_nha) VALUES (" & cs & ", N'Nhà PV')")
+        Dim tang = NewId("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng PV')")
+        Dim rooms = {NewId("INSERT INTO dmPhongHoc (So_phong, ID_co_so, ID_nha, ID_tang, Suc_chua) VALUES (N'PV-A', " & cs & ", " & nha & ", " & tang & ", 40)"),
+                     NewId("INSERT INTO dmPhongHoc (So_phong, ID_co_so, ID_nha, ID_tang, Suc_chua) VALUES (N'PV-B', " & cs & ", " & nha & ", " & tang & ", 50)")}
+        Const gv As String = "00000000-0000-0000-0000-0000000000d9"
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'PV-GV', N'Giảng viên phạm vi')" & vbCrLf &
+                        "INSERT INTO ML_ThamSoGiaoVienPhong (ID_cb, ID_phong, Ghi_chu) VALUES (N'" & gv & "', " & rooms(0) & ", N'')")
+        Dim drop = GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThamSoGiaoViens()
+                frm.Show()
+                frm.grvDanhSachGiaoVien.FocusedRowHandle = RowOf(frm.grvDanhSachGiaoVien, "ID_cb", gv)
+                DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSachGiaoVien, frm.BandedGridColumn4), "OK",
+                    Sub(d As lorlaVia_ChonPhongHocs)
+                        Assert.Equal("PV-A", d.grvDanhSach.GetRowCellValue(0, "So_phong"))
+                        d.grvDanhSachPhong.FocusedRowHandle = RowOf(d.grvDanhSachPhong, "So_phong", "PV-B")
+                        drop.Invoke(d.grcDanhSach, {New DragEventArgs(New DataObject(d.grvDanhSachPhong.GetFocusedDataRow()), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+                        Application.DoEvents()
+                        Assert.Equal("PV-A PV-B", String.Join(" ", Enumerable.Range(0, d.grvDanhSach.RowCount).Select(Function(h) d.grvDanhSach.GetRowCellValue(h, "So_phong")).OfType(Of String)()))
+                        d.btnDuyet.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal(rooms, Connect.SelectTable("SELECT ID_phong FROM ML_ThamSoGiaoVienPhong WHERE ID_cb = N'" & gv & "' ORDER BY ID_phong").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
+        Finally
+            Connect.Execute("DELETE FROM ML_ThamSoGiaoVienPhong WHERE ID_phong IN (" & rooms(0) & ", " & rooms(1) & ")" & vbCrLf & "DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'" & vbCrLf &
+                            "DELETE FROM dmPhongHoc WHERE ID_phong IN (" & rooms(0) & ", " & rooms(1) & ")" & vbCrLf & "DELETE FROM dmTang WHERE ID_TANG = " & tang & vbCrLf &
+                            "DELETE FROM dmToaNha WHERE ID_nha = " & nha & vbCrLf & "DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & cs)
+        End Try
+    End Sub
 End Class
