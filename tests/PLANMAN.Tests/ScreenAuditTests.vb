@@ -630,4 +630,34 @@ Public Class ScreenAuditTests
                             "DELETE FROM dmToaNha WHERE ID_nha = " & nha & vbCrLf & "DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & cs)
         End Try
     End Sub
+    ' The candidates' column settings of the exam period's subjects dialog (btnCaiDatTruongDuLieuSuDung_MonChuaChon): the
+    ' user's columns are listed in lorlaVia_ChuongTrinhDaoTaoFieldName; one switched off there is hidden in the list.
+    <Fact>
+    Public Sub ChonDoiTuongThi_HidesTheCandidatesColumnSwitchedOffInItsSettings()
+        Dim ids = NewExamTerm()
+        Dim user = CStr(mdlCommon.gobjUser.UserID)
+        Try
+            Dim hidden As Boolean
+            Using frm As New lorlaVia_DotThiTheoKy()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = Year
+                frm.grvDanhSach.FocusedRowHandle = RowOf(frm.grvDanhSach, "ID_dot_thi", ids(5))
+                DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSach, frm.GridColumn7), "OK",
+                    Sub(d As lorlaVia_ChonDoiTuongThi)
+                        Assert.True(d.grvDanhSachChon.Columns("Ten_lop_hp").Visible)
+                        d.btnCaiDatTruongDuLieuSuDung_MonChuaChon.PerformClick()
+                        hidden = Not d.grvDanhSachChon.Columns("Ten_lop_hp").Visible
+                    End Sub,
+                    Sub(f As lorlaVia_ChuongTrinhDaoTaoFieldName)
+                        f.grvDanhSach.SetRowCellValue(RowOf(f.grvDanhSach, "FieldName", "Ten_lop_hp"), "isActive", False)
+                        f.btnLuu.PerformClick()
+                    End Sub)
+            End Using
+            Assert.True(hidden)
+        Finally
+            Connect.Execute("DELETE FROM TCT_ChonDoiTuongThi_MonChuaChon_FieldName WHERE UserID = N'" & user & "'")
+            DropExamTerm(ids)
+        End Try
+    End Sub
 End Class
