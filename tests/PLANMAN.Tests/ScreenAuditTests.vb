@@ -53,6 +53,10 @@ Public Class ScreenAuditTests
                 DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn6), "Yes")
                 Assert.Equal("", rounds())
                 Assert.Equal(0, view.GetRowCellValue(0, "ID_xep_tkb"))
+                ' a round made elsewhere shows once the list is reloaded
+                Connect.Execute("INSERT INTO ML_XepTKB_Lan (Ky_dang_ky, TT, Mo_ta, ID_cb_tao) VALUES (" & ky & ", 2, N'Đợt khác', N'" & CStr(mdlCommon.gobjUser.UserID) & "')")
+                frm.btnTaiDuLieu.PerformClick()
+                Assert.Equal("Đợt khác", view.GetRowCellValue(0, "Mo_ta"))
             End Using
         Finally
             Connect.Execute("DELETE FROM ML_XepTKB_Lan WHERE Ky_dang_ky = " & ky & vbCrLf & "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky & vbCrLf &
@@ -658,6 +662,34 @@ Public Class ScreenAuditTests
         Finally
             Connect.Execute("DELETE FROM TCT_ChonDoiTuongThi_MonChuaChon_FieldName WHERE UserID = N'" & user & "'")
             DropExamTerm(ids)
+        End Try
+    End Sub
+    ' The year plans listed from the registration periods (lorlaVia_DanhSachKeHoachNam): its grid button creates a year
+    ' plan (frmLapKeHoachNamCreate), which the list then shows.
+    <Fact>
+    Public Sub DanhSachKeHoachNam_CreatesAYearPlanAndListsIt()
+        Const namHoc As String = "2095-2096"
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim listed As Boolean
+            Using frm As New lorlaVia_DanhSachDotDangKy()
+                frm.Show()
+                DirectoryScreenTests.Steps(Sub() frm.btnKeHoachNamDanhSach.PerformClick(), "OK",
+                    Sub(d As lorlaVia_DanhSachKeHoachNam)
+                        d.grvDanhSachNam.FocusedRowHandle = 0
+                        CatalogueScreenTests.PressCell(d.grvDanhSachNam, d.GridColumn4)
+                        listed = Enumerable.Range(0, d.grvDanhSachNam.RowCount).Any(Function(h) Equals(d.grvDanhSachNam.GetRowCellValue(h, "Nam_hoc"), namHoc))
+                    End Sub,
+                    Sub(c As frmLapKeHoachNamCreate)
+                        c.Controls.OfType(Of TextBox)().Single().Text = namHoc
+                        c.Controls.OfType(Of NumericUpDown)().First().Value = 4
+                        c.Controls.OfType(Of Button)().First(Function(b) b.Text = "Tạo").PerformClick()
+                    End Sub)
+            End Using
+            Assert.True(listed)
+            Assert.Equal(4, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachTuan t JOIN PLAN_KeHoachNam n ON n.ID_kh = t.ID_kh WHERE n.Nam_hoc = N'" & namHoc & "'")))
+        Finally
+            PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
 End Class
