@@ -93,13 +93,14 @@ Namespace ESS.Bussines
                 Next
                 mGv.DefaultView.Sort = "Ten_giaovien"
                 mGv = mGv.DefaultView.ToTable
+                mGv.Columns.Add("ID_canbo", GetType(String), "ID_cb") ' the session dialog's lecturer list takes its value by this name
             End If
             Return mGv
         End Function
 
-        ' Lecturers of a department (0 = all) with ID_cb, Ten_giaovien.
+        ' Lecturers of a department (0 = all) with ID_cb, Ten_giaovien (and STT, Ma_cb, Ho_ten as the lecturer assignment grid shows them).
         Public Function Danhsach_giaovien(ID_bm As Object) As DataTable
-            Return Q("SELECT ID_cb, Ho_ten AS Ten_giaovien FROM PLAN_GiaoVien WHERE ISNULL(Active,1) = 1 AND (@b = 0 OR ID_bm = @b) ORDER BY Ho_ten", P("@b", If(IsNumeric(ID_bm), CInt(ID_bm), 0)))
+            Return Q("SELECT ROW_NUMBER() OVER (ORDER BY Ho_ten) AS STT, ID_cb, Ma_cb, Ho_ten, Ho_ten AS Ten_giaovien FROM PLAN_GiaoVien WHERE ISNULL(Active,1) = 1 AND (@b = 0 OR ID_bm = @b) ORDER BY Ho_ten", P("@b", If(IsNumeric(ID_bm), CInt(ID_bm), 0)))
         End Function
 
         Public Function Danhsach_phong() As DataTable
@@ -110,6 +111,12 @@ Namespace ESS.Bussines
         ' The sessions of the week of a department's subjects (0 = all), for assigning lecturers.
         Public Function Danhsach_sukien(ID_bm As Object) As DataTable
             Dim dt As DataTable = List_su_kien()
+            ' the lecturer assignment grid also shows each session's lecturer, and sorts by the day
+            dt.Columns.Add("Thu_Int", GetType(Integer)) : dt.Columns.Add("Ho_ten", GetType(String)) : dt.Columns.Add("ID_cb", GetType(String))
+            For Each r As DataRow In dt.Rows
+                Dim i As Integer = N(r("STT"))
+                r("Thu_Int") = ds_sukiens.Items(i).Thu : r("Ho_ten") = ds_sukiens.Ten_giaovien(i) : r("ID_cb") = ds_sukiens.Items(i).ID_cb
+            Next
             Dim bm As Integer = If(IsNumeric(ID_bm), CInt(ID_bm), 0)
             If bm = 0 Then Return dt
             Dim mons As New HashSet(Of Integer)(Q("SELECT ID_mon FROM dmMonHoc WHERE ID_bm = @b", P("@b", bm)).Rows.Cast(Of DataRow).Select(Function(r) N(r(0))))
@@ -122,7 +129,11 @@ Namespace ESS.Bussines
 
         ' All sessions: STT (index), class, subject, lecturer, room, day, period, length.
         Public Function List_su_kien() As DataTable
-            Return SessionTable(Function(s) True)
+            Dim dt As DataTable = SessionTable(Function(s) True)
+            ' the event grid names the group Top_thu and shows the kind of periods
+            dt.Columns("Top").ColumnName = "Top_thu" : dt.Columns.Add("Loai_tiet", GetType(Integer))
+            For Each r As DataRow In dt.Rows : r("Loai_tiet") = ds_sukiens.Items(N(r("STT"))).Loai_tiet : Next
+            Return dt
         End Function
 
         Private Function SessionTable(pick As Func(Of Su_kien, Boolean)) As DataTable
@@ -164,12 +175,13 @@ Namespace ESS.Bussines
             Return SessionTable(Function(s) s.ID_phong = id AndAlso s.Thu < 0)
         End Function
 
-        ' ---- week grids: columns Ca, Tiet, then one per teaching day; a cell holds the session placed there ----
-        Private Function Grid(pick As Func(Of Su_kien, Boolean), who As Func(Of Integer, String)) As DataTable
+        ' ---- week grids: one column per teaching day (named by its Thu, as the screens read it; the screens' grids give the period in
+        ' their fixed columns, the prints' Ca and Tiet columns before the days); a cell holds the session placed there ----
+        Private Function Grid(pick As Func(Of Su_kien, Boolean), who As Func(Of Integer, String), Optional periods As Boolean = False) As DataTable
             Dim dt As New DataTable
             dt.Columns.Add("Ca", GetType(String)) : dt.Columns.Add("Tiet", GetType(String))
             For t As Integer = EnumNConst.Thu_bat_dau To EnumNConst.Thu_ket_thuc
-                dt.Columns.Add("Thu" & (t + 2), GetType(String))
+                dt.Columns.Add(CStr(t), GetType(String)).Caption = "Thu" & (t + 2)
             Next
             Dim perShift As Integer = Math.Max(EnumNConst.So_tiet_ca_NC, 1)
             For p As Integer = 0 To EnumNConst.So_tiet_ngay - 1
@@ -183,34 +195,35 @@ Namespace ESS.Bussines
                     dt.Rows(p)(col) = (If(Str(dt.Rows(p)(col)) = "", "", Str(dt.Rows(p)(col)) & vbCrLf) & s.Ten_mon & vbCr & who(i)).ToString
                 Next
             Next
+            If Not periods Then dt.Columns.Remove("Ca") : dt.Columns.Remove("Tiet")
             Return dt
         End Function
 
-        Public Function Lich_lop(idx_lop As Integer) As DataTable
+        Public Function Lich_lop(idx_lop As Integer, Optional periods As Boolean = False) As DataTable
             Dim id As Integer = LopAt(idx_lop)
-            Return Grid(Function(s) s.ID_lop = id, Function(i) ds_sukiens.Ten_giaovien(i) & vbCr & ds_sukiens.Ten_phong(i))
+            Return Grid(Function(s) s.ID_lop = id, Function(i) ds_sukiens.Ten_giaovien(i) & vbCr & ds_sukiens.Ten_phong(i), periods)
         End Function
 
-        Public Function Lich_giaovien(idx_gv As Integer) As DataTable
+        Public Function Lich_giaovien(idx_gv As Integer, Optional periods As Boolean = False) As DataTable
             Dim id As String = GvAt(idx_gv)
-            Return Grid(Function(s) s.ID_cb = id, Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ten_phong(i))
+            Return Grid(Function(s) s.ID_cb = id, Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ten_phong(i), periods)
         End Function
 
-        Public Function Lich_phong(idx_phong As Integer) As DataTable
+        Public Function Lich_phong(idx_phong As Integer, Optional periods As Boolean = False) As DataTable
             Dim id As Integer = PhongAt(idx_phong)
-            Return Grid(Function(s) s.ID_phong = id, Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ten_giaovien(i))
+            Return Grid(Function(s) s.ID_phong = id, Function(i) ds_sukiens.Items(i).Ten_lop & vbCr & ds_sukiens.Ten_giaovien(i), periods)
         End Function
 
         Public Function Lich_lop_print(idx_lop As Integer) As DataTable
-            Return Lich_lop(idx_lop)
+            Return Lich_lop(idx_lop, True)
         End Function
 
         Public Function Lich_giaovien_print(idx_gv As Integer) As DataTable
-            Return Lich_giaovien(idx_gv)
+            Return Lich_giaovien(idx_gv, True)
         End Function
 
         Public Function Lich_phong_print(idx_phong As Integer) As DataTable
-            Return Lich_phong(idx_phong)
+            Return Lich_phong(idx_phong, True)
         End Function
 
         ' ---- placing ----
@@ -374,12 +387,12 @@ Namespace ESS.Bussines
 
         ' Adds one session (its plan row is found by week, class and subject) and gives back its ID.
         Public Function InsertDB_TKB(s As Su_kien) As Integer
-            Return N(mdlDb.S("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, ID_cb, ID_phong, Top_thu, Da_xep_lich) " &
-                "SELECT TOP 1 km.ID_kh_mon, km.ID_lop, km.ID_mon, @t, @Thu, @Tiet, @So_tiet, @Ca_hoc, @ID_cb, @ID_phong, @Top_thu, @Da FROM PLAN_KeHoachMon km " &
+            Return N(mdlDb.S("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, ID_cb, ID_phong, Top_thu, Da_xep_lich, Loai_tiet) " &
+                "SELECT TOP 1 km.ID_kh_mon, km.ID_lop, km.ID_mon, @t, @Thu, @Tiet, @So_tiet, @Ca_hoc, @ID_cb, @ID_phong, @Top_thu, @Da, @Loai FROM PLAN_KeHoachMon km " &
                 "WHERE km.ID_lop = @lop AND km.ID_mon = @mon AND (@hk = 0 OR km.Hoc_ky = @hk) AND (@nh = '' OR km.Nam_hoc = @nh); SELECT SCOPE_IDENTITY()",
                 P("@t", If(s.ID_kh_tuan > 0, s.ID_kh_tuan, Tuan_no)), P("@Thu", s.Thu), P("@Tiet", s.Tiet), P("@So_tiet", s.So_tiet), P("@Ca_hoc", s.Ca_hoc),
                 P("@ID_cb", If(s.ID_cb = "", DBNull.Value, CType(s.ID_cb, Object))), P("@ID_phong", If(s.ID_phong > 0, CType(s.ID_phong, Object), DBNull.Value)),
-                P("@Top_thu", s.Top_thu), P("@Da", s.Thu >= 0 AndAlso s.Tiet >= 0), P("@lop", s.ID_lop), P("@mon", s.ID_mon), P("@hk", mHoc_ky), P("@nh", mNam_hoc)))
+                P("@Top_thu", s.Top_thu), P("@Da", s.Thu >= 0 AndAlso s.Tiet >= 0), P("@Loai", s.Loai_tiet), P("@lop", s.ID_lop), P("@mon", s.ID_mon), P("@hk", mHoc_ky), P("@nh", mNam_hoc)))
         End Function
 
         ' Removes every session of a week.
