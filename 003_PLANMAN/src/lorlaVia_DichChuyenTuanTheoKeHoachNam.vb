@@ -254,6 +254,7 @@ ORDER BY b.Tuan_thu", False, CacheConnect.CacheExpiryTime.seconds_300)
                 su_kien.ID = dr("ID")
                 su_kien.Ghi_chu = dr("Ghi_chu").ToString
                 su_kien.ID_loai_doi_tuong = IIf(IsNumeric(dr("ID_loai_doi_tuong")), dr("ID_loai_doi_tuong"), 0)
+                su_kien.Loai_tiet = IIf(IsNumeric(dr("Loai_tiet")), dr("Loai_tiet"), 0)
                 su_kien.Tu_nam = dr("Tu_nam_new")
                 su_kien.Den_nam = dr("Den_nam_new")
                 su_kien.Tu_tuan = dr("Tu_tuan_new")
