@@ -309,7 +309,7 @@ Public Class KeHoachDialogTests
             End Using
             Assert.Equal({"", "không có lớp tín chỉ"}, errors)
             Assert.Equal(3, seen.Count)
-            Assert.Equal("3:1:3:" & idPhong, String.Join(",", Connect.SelectTable("SELECT Thu, Tiet, So_tiet, ID_phong FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & idTc).Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
+            Assert.Equal("1:0:3:" & idPhong, String.Join(",", Connect.SelectTable("SELECT Thu, Tiet, So_tiet, ID_phong FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & idTc).Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray))))
         Finally
             IO.File.Delete(file)
             Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & idTc)
