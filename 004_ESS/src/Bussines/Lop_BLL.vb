@@ -15,7 +15,9 @@ Namespace ESS.Bussines
             AddLops(dsID_lops)
         End Sub
 
-        ' Ra_truong: 0 studying, 1 graduated; Dang_hoc = 1: only classes that have studying students; Lop_chuyen_nganh 0/1; -1 = any.
+        ' Ra_truong: 0 studying, 1 graduated; Dang_hoc = 1: only classes that have studying students; -1 = any. Lop_chuyen_nganh 0:
+        ' ordinary classes only; 1: specialisation classes too (the forecast screens narrow to them in their own SQL, and the
+        ' choose-subjects dialog must list the caller's ordinary class); -1 = any.
         Public Sub New(Ra_truong As Integer, Dang_hoc As Integer, Lop_chuyen_nganh As Integer)
             AddFlags(Ra_truong, Dang_hoc, Lop_chuyen_nganh)
         End Sub
@@ -47,7 +49,7 @@ Namespace ESS.Bussines
         Private Sub AddFlags(Ra_truong As Integer, Dang_hoc As Integer, Lop_chuyen_nganh As Integer)
             If Ra_truong >= 0 Then mWhere &= " AND ISNULL(l.Ra_truong,0) = " & Ra_truong
             If Dang_hoc = 1 Then mWhere &= " AND EXISTS (SELECT 1 FROM STU_DanhSach ds WHERE ds.ID_lop = l.ID_lop AND ds.Trang_thai = 0)"
-            If Lop_chuyen_nganh >= 0 Then mWhere &= " AND ISNULL(l.Lop_chuyen_nganh,0) = " & Lop_chuyen_nganh
+            If Lop_chuyen_nganh = 0 Then mWhere &= " AND ISNULL(l.Lop_chuyen_nganh,0) = 0"
         End Sub
 
         Private Function Sel(cols As String, Optional extra As String = "", Optional order As String = "", Optional more As SqlParameter() = Nothing) As DataTable
