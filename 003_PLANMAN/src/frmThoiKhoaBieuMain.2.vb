@@ -258,7 +258,7 @@ Partial Public Class frmThoiKhoaBieuMain
                 ' Save as.
                 tu_tuan = ID_tuan_full(frm.cmbTu_tuan.SelectedIndex)
                 den_tuan = ID_tuan_full(frm.cmbDen_tuan.SelectedIndex)
-                ' The whole chosen range is removed after one confirmation, and the open week is
+                ' The whole chosen range is cleared after one confirmation, and the open week is
                 ' reloaded afterwards.
                 Xoa_nhieu_tuan(tu_tuan, den_tuan)
                 Thongbao("Đã xoá thành công !!!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

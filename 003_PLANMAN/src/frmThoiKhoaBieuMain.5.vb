@@ -119,7 +119,7 @@ Partial Public Class frmThoiKhoaBieuMain
     Private Sub Xoa_nhieu_tuan(Tu_tuan As Integer, Den_tuan As Integer)
         Try
             ' The range is inclusive, and nothing runs when Tu_tuan > Den_tuan. A failure part way
-            ' leaves the earlier weeks deleted.
+            ' leaves the earlier weeks cleared.
             For i As Integer = Tu_tuan To Den_tuan
                 us4.DeleteDB(i)
             Next

@@ -795,8 +795,8 @@ Public Class frmThoiKhoaBieuMain_GiaoVien
 
                 If i < Den_tuan Then
                     ID_kh_tuan = ID_kh_tuans(i + 1)
-                    ' The next week's stored schedule is deleted before us_next is built, so
-                    ' us_next loads the week as it stands after the delete.
+                    ' The next week's stored schedule is cleared before us_next is built, so
+                    ' us_next loads the week's sessions unplaced.
                     us.DeleteDB(ID_kh_tuan)
                     Dim us_next As New ESS.Bussines.Xep_ThoiKhoaBieu_BLL(ID_kh_tuan, Hoc_ky, Nam_hoc)
                     For ii As Integer = 0 To us.ds_sukiens.Count - 1

@@ -413,4 +413,30 @@ Public Class TimetableJobTests
                    End Try
                End Sub)
     End Sub
+    <Fact>
+    Public Sub SchedulingAutoAs_GivesTheLaterWeeksSessionsTheFirstWeeksPlaces_WhichItSaves()
+        OnWeek(Sub(frm, ids)
+                   ' each week holds a 2-period session (week 1's on Tuesday, period 5; week 2's elsewhere) and an unplaced 3-period one
+                   For Each k In {Tuple.Create(ids(1), "3, 5, 1"), Tuple.Create(ids(2), "1, 0, 1")}
+                       For Each v In {k.Item2 & ", 2", "-1, -1, 0, 3"}
+                           Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, Da_xep_lich, So_tiet, ID_cb, Ca_hoc, Top_thu, Loai_tiet) VALUES (" &
+                                           ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & k.Item1 & ", " & v & ", N'GV-J', 0, 1, 0)")
+                       Next
+                   Next
+                   Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                     Dim o = TryCast(f, frmTKB_sapxep_auto)
+                                                                     If o Is Nothing Then Return False
+                                                                     o.cmbTu_tuan.SelectedIndex = 0 : o.cmbDen_tuan.SelectedIndex = 1
+                                                                     o.Controls.OfType(Of Button)().First(Function(b) b.Text = "Xếp").PerformClick()
+                                                                     Return True
+                                                                 End Function)
+                       frm.mnuSchedulingAuto_as.PerformClick()
+                       Assert.Contains(answer.Seen, Function(x) x.Contains("Đã sắp xếp xong"))
+                   End Using
+                   ' periods, day, period, placed
+                   Dim week = Function(w As Integer) Rows("SELECT So_tiet, Thu, Tiet, Da_xep_lich FROM PLAN_Sukiens WHERE ID_kh_tuan = " & w & " ORDER BY So_tiet")
+                   Assert.Equal("2.3.5.True 3.0.0.True", week(ids(1)))
+                   Assert.Equal(week(ids(1)), week(ids(2)))
+               End Sub)
+    End Sub
 End Class

@@ -121,7 +121,7 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
-    Public Sub ThoiKhoaBieuMain_SchedulesTheWeekAutomatically_SavesIt_AndDeletesIt()
+    Public Sub ThoiKhoaBieuMain_SchedulesTheWeekAutomatically_SavesIt_AndClearsIt()
         OnWeekWithSession(
             Sub(frm)
                 Dim fg = frm.fgLop, week = " FROM PLAN_Sukiens WHERE ID_kh_tuan = " & CInt(frm.cmbTuan.SelectedValue)
@@ -132,7 +132,11 @@ Public Class TimetableReportTests
                     frm.cmdSave.PerformClick()
                     Assert.Equal("0:0:True", String.Join(":", Connect.SelectTable("SELECT Thu, Tiet, Da_xep_lich" & week).Rows(0).ItemArray))
                     frm.cmdDelete.PerformClick()
-                    Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*)" & week)))
+                    ' the week's grid is emptied, its session left unplaced and counted as unscheduled
+                    Assert.Equal("-1:-1:False", String.Join(":", Connect.SelectTable("SELECT Thu, Tiet, Da_xep_lich" & week).Rows.Cast(Of DataRow)().Single().ItemArray))
+                    r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop")) = "TKB-L1")
+                    Assert.Equal("", Convert.ToString(fg(r, "0.1")))
+                    Assert.Equal("1/1", frm.lblNo.Text)
                     Assert.Contains(answer.Seen, Function(x) x.Contains("Đã xoá thành công"))
                 End Using
             End Sub, placed:=False)
@@ -154,7 +158,7 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
-    Public Sub ThoiKhoaBieuMain_CopiesTheWeeksPlacesToTheWeeksChosen_AndDeletesTheirTimetables()
+    Public Sub ThoiKhoaBieuMain_CopiesTheWeeksPlacesToTheWeeksChosen_AndClearsTheirTimetables()
         OnWeekWithSession(
             Sub(frm)
                 ' week 1 holds the same session, not placed yet
@@ -173,7 +177,7 @@ Public Class TimetableReportTests
                     frm.mnuSave_as.PerformClick()
                     Assert.Equal("1.0 1.0", sessions())
                     frm.mnuDelete_as.PerformClick()
-                    Assert.Equal("", sessions())
+                    Assert.Equal("-1.-1 -1.-1", sessions())
                 End Using
             End Sub)
     End Sub

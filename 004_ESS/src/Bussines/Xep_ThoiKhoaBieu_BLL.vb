@@ -395,9 +395,9 @@ Namespace ESS.Bussines
                 P("@Top_thu", s.Top_thu), P("@Da", s.Thu >= 0 AndAlso s.Tiet >= 0), P("@Loai", s.Loai_tiet), P("@lop", s.ID_lop), P("@mon", s.ID_mon), P("@hk", mHoc_ky), P("@nh", mNam_hoc)))
         End Function
 
-        ' Removes every session of a week.
+        ' Clears a week's timetable: its sessions stay (class, subject, lecturer, room, length), unplaced.
         Public Sub DeleteDB(ID_kh_tuan As Integer)
-            X("DELETE FROM PLAN_Sukiens WHERE ID_kh_tuan = @t", P("@t", ID_kh_tuan))
+            X("UPDATE PLAN_Sukiens SET Thu = -1, Tiet = -1, Da_xep_lich = 0 WHERE ID_kh_tuan = @t", P("@t", ID_kh_tuan))
         End Sub
 
         ' Adds one more unplaced session like stt (same class, subject, lecturer, room and length).
