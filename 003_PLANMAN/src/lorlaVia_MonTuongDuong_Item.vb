@@ -68,7 +68,7 @@ Public Class lorlaVia_MonTuongDuong_Item
         End Try
     End Sub
 
-    Private Sub luID_mon2_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub luID_mon2_KeyDown(sender As Object, e As KeyEventArgs) Handles luID_mon2.KeyDown
         Try
             If e.KeyCode = Keys.Delete Then
                 Me.luID_mon2.EditValue = Nothing
@@ -79,7 +79,7 @@ Public Class lorlaVia_MonTuongDuong_Item
         End Try
     End Sub
 
-    Private Sub luID_mon_tuong_duong1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub luID_mon_tuong_duong1_KeyDown(sender As Object, e As KeyEventArgs) Handles luID_mon_tuong_duong1.KeyDown
         Try
             If e.KeyCode = Keys.Delete Then
                 Me.luID_mon_tuong_duong1.EditValue = Nothing
@@ -90,7 +90,7 @@ Public Class lorlaVia_MonTuongDuong_Item
         End Try
     End Sub
 
-    Private Sub luID_mon_tuong_duong2_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub luID_mon_tuong_duong2_KeyDown(sender As Object, e As KeyEventArgs) Handles luID_mon_tuong_duong2.KeyDown
         Try
             If e.KeyCode = Keys.Delete Then
                 Me.luID_mon_tuong_duong2.EditValue = Nothing
@@ -110,21 +110,21 @@ Public Class lorlaVia_MonTuongDuong_Item
         End Try
     End Sub
 
-    Private Sub luID_mon2_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub luID_mon2_EditValueChanged(sender As Object, e As EventArgs) Handles luID_mon2.EditValueChanged
         Try
             Me.nrTy_le2.Value = 100 - Me.nrTy_le1.Value
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub luID_mon_tuong_duong1_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub luID_mon_tuong_duong1_EditValueChanged(sender As Object, e As EventArgs) Handles luID_mon_tuong_duong1.EditValueChanged
         Try
             Me.nrTy_le_tuong_duong1.Value = 100 - Me.nrTy_le_tuong_duong2.Value
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub luID_mon_tuong_duong2_EditValueChanged(sender As Object, e As EventArgs)
+    Private Sub luID_mon_tuong_duong2_EditValueChanged(sender As Object, e As EventArgs) Handles luID_mon_tuong_duong2.EditValueChanged
         Try
             Me.nrTy_le_tuong_duong2.Value = 100 - Me.nrTy_le_tuong_duong1.Value
         Catch ex As Exception

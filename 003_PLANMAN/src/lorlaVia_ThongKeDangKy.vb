@@ -302,7 +302,7 @@ Public Class lorlaVia_ThongKeDangKy
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
-    Private Sub cmdDSChuaDangKy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDSChuaDangKy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmddsChuaDangKy.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim dtTemp As DataTable = CType(grcDanhSach.DataSource, DataTable)
