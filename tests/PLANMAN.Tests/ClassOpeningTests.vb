@@ -1,0 +1,116 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' The jobs of the class-opening screen (frmMoLopVaPhanPhong, menu 301): creating, splitting, copying and deleting credit
+' classes, giving them lecturers, rooms and administrative classes, and registering students in them.
+<Collection("Program")>
+Public Class ClassOpeningTests
+    ' The timetable fixture (term 1 of 2031: weeks 1-2, system TKB, class TKB-L1) with its credit class TKB-TC.1, and a
+    ' training programme of that system teaching the class's subject (2 credits, 30 periods); returns plan ids, credit
+    ' class ids and the programme.
+    Private Shared Function Make() As Integer()()
+        Dim ids = TimetableGridTests.MakePlan(2031)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim cn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành mở lớp') SELECT @@IDENTITY"))
+        Dim dt = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh) VALUES (" & ids(3) & ", 0, 2091, " & cn & ") SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, So_hoc_trinh, Ly_thuyet, Thuc_hanh, Ky_thu) VALUES (" & dt & ", " & tc(1) & ", 2, 30, 0, 1)")
+        Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
+        Return New Integer()() {ids, tc, New Integer() {dt, cn}}
+    End Function
+
+    ' Removes the fixture and every subject offer, class and session the jobs added to its period.
+    Private Shared Sub Drop(d As Integer()())
+        Dim ky = d(1)(0)
+        Dim lops = "(SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & "))"
+        Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc IN " & lops)
+        Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN " & lops)
+        Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc IN " & lops)
+        Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & ")")
+        Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky)
+        Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & d(0)(4))
+        Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & d(2)(0))
+        Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & d(2)(0))
+        Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & d(2)(1))
+        TimetableScreenTests.DropCreditClass(d(1))
+        TimetableGridTests.DropPlan(d(0))
+    End Sub
+
+    ' The screen on the fixture's period, its credit class focused (and ticked when asked).
+    Private Shared Function Open(d As Integer()(), Optional tick As Boolean = True) As frmMoLopVaPhanPhong
+        Assert.True(Program.SignIn("admin"))
+        Dim frm As New frmMoLopVaPhanPhong()
+        frm.Show()
+        Application.DoEvents()
+        frm.cmbNamHoc.SelectedValue = 2031
+        frm.cmbHocKy.SelectedValue = 1
+        frm.luDot.EditValue = d(1)(0)
+        frm.btnReload.PerformClick()
+        Dim v = frm.bgrvDanhSach
+        v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = d(1)(3))
+        If tick Then v.SetRowCellValue(v.FocusedRowHandle, "Chon", True)
+        Return frm
+    End Function
+
+    ' The texts a dialog shows (a message box draws its own).
+    Private Shared Function Said(f As Form) As String
+        Dim box = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return String.Join(" ", f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).Select(Function(c) c.Text)) & If(box Is Nothing, "", " " & CStr(box.GetValue(f)))
+    End Function
+
+    ' Presses Yes (or OK) on a message box, recording what it said.
+    Private Shared Function Yes(seen As List(Of String), f As Form) As Boolean
+        seen.Add(f.Text & ": " & Said(f))
+        Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) {"Yes", "OK"}.Contains(x.Text.Replace("&", "")))
+        If b IsNot Nothing Then b.PerformClick()
+        Return b IsNot Nothing
+    End Function
+
+    ' Answers the dialog of type T with act (its faults recorded, so that the run goes on) and message boxes with Yes.
+    Private Shared Function Drive(Of T As Form)(seen As List(Of String), act As Action(Of T)) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not TypeOf f Is T Then Return Yes(seen, f)
+                   Try
+                       act(DirectCast(f, T))
+                   Catch ex As Exception
+                       seen.Add("fault: " & ex.Message)
+                   End Try
+                   Return False
+               End Function
+    End Function
+
+    ' Tạo lớp tín chỉ: in its dialog the subject of the programme is ticked and loaded, its session given a day and
+    ' the period's weeks; saving adds the subject offer, its class and the session, and the list shows the class.
+    <Fact>
+    Public Sub TaoLopTinChi_AddsTheTickedSubjectsClassWithItsSession()
+        Dim d = Make()
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Drive(Of lorlaVia_ThemLopTinChi)(seen, Sub(t)
+                                                                                                  t.luID_he.EditValue = d(0)(3)
+                                                                                                  t.luMonHoc.ShowPopup()
+                                                                                                  Dim m = t.grvMonHoc
+                                                                                                  m.SelectRow(Enumerable.Range(0, m.DataRowCount).Single(Function(i) CInt(m.GetRowCellValue(i, "ID_mon")) = d(1)(1)))
+                                                                                                  t.luMonHoc.ClosePopup()
+                                                                                                  t.btnTai.PerformClick()
+                                                                                                  Dim g = t.grvDanhSachLopSuKien, w = t.grvKeHoachTuan
+                                                                                                  For Each c In {"Tu_tuan", "Den_tuan"}
+                                                                                                      Dim wk = w.GetDataRow(If(c = "Tu_tuan", 0, 1))
+                                                                                                      g.SetRowCellValue(0, c, wk("Tuan_thu"))
+                                                                                                      g.SetRowCellValue(0, c.Replace("tuan", "ngay"), wk(c.Replace("tuan", "ngay")))
+                                                                                                  Next
+                                                                                                  g.SetRowCellValue(0, "Thu", 2)
+                                                                                                  g.SetRowCellValue(0, "Tiet", 0)
+                                                                                                  t.btnLuu.PerformClick()
+                                                                                              End Sub)), frm = Open(d, False)
+                frm.btnTaoLopTinChi.PerformClick()
+                Assert.Contains("TKB-TC 1", Enumerable.Range(0, frm.bgrvDanhSach.DataRowCount).Select(Function(i) CStr(frm.bgrvDanhSach.GetRowCellValue(i, "Ten_lop_tc"))))
+            End Using
+            Assert.Equal({"Thông báo: OK Hoàn thành"}, seen)
+            Dim r = Connect.SelectTable("SELECT m.So_tin_chi, m.Ly_thuyet, l.Tu_tuan, l.Den_tuan, s.Thu, s.Tiet, s.Tu_tuan, s.Den_tuan FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp = N'TKB-TC 1'")
+            Assert.Equal("2:30:1:2:2:0:1:2", String.Join(":", r.Rows.Cast(Of DataRow)().Single().ItemArray))
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+End Class
