@@ -19,16 +19,31 @@ Public Class ClassOpeningTests
         Return New Integer()() {ids, tc, New Integer() {dt, cn}}
     End Function
 
+    Private Const Sv1 As String = "00000000-0000-0000-0000-00000000f1a1", Sv2 As String = "00000000-0000-0000-0000-00000000f1a2"
+
+    ' Two students of the class TKB-L1 registered in the fixture's credit class: SV-G1 Trần Bình, SV-G2 Lê An.
+    Private Shared Sub Students(d As Integer()())
+        For Each s In {(Sv1, "SV-G1", "Trần Bình"), (Sv2, "SV-G2", "Lê An")}
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & s.Item1 & "', N'" & s.Item2 & "', N'" & s.Item3 & "')")
+            Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & s.Item1 & "', " & d(0)(4) & ", 0)")
+            Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'" & s.Item1 & "', " & d(1)(3) & ", 1, 0, 0, 0)")
+        Next
+    End Sub
+
     ' Removes the fixture and every subject offer, class and session the jobs added to its period.
     Private Shared Sub Drop(d As Integer()())
         Dim ky = d(1)(0)
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_mon_tc = " & d(1)(2) & " WHERE ID_lop_tc = " & d(1)(3))
         Dim lops = "(SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & "))"
         Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc IN " & lops)
+        Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & d(0)(4))
+        Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv IN (N'" & Sv1 & "', N'" & Sv2 & "')")
         Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN " & lops)
         Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc IN " & lops)
         Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & ")")
         Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky)
         Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & d(0)(4))
+        Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Noi_dung LIKE N'%ID_mon_tc=" & d(1)(2) & " %' OR Noi_dung LIKE N'%ID_lop_tc: " & d(1)(3) & "'")
         Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & d(2)(0))
         Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & d(2)(0))
         Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & d(2)(1))
@@ -109,6 +124,87 @@ Public Class ClassOpeningTests
             Assert.Equal({"Thông báo: OK Hoàn thành"}, seen)
             Dim r = Connect.SelectTable("SELECT m.So_tin_chi, m.Ly_thuyet, l.Tu_tuan, l.Den_tuan, s.Thu, s.Tiet, s.Tu_tuan, s.Den_tuan FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp = N'TKB-TC 1'")
             Assert.Equal("2:30:1:2:2:0:1:2", String.Join(":", r.Rows.Cast(Of DataRow)().Single().ItemArray))
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+    ' The rows of table (a query's columns joined by ":") of the classes of the fixture's period, by class name.
+    Private Shared Function Classes(d As Integer()(), cols As String) As List(Of String)
+        Return Connect.SelectTable("SELECT " & cols & " FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " ORDER BY l.Ten_lop_hp").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToList()
+    End Function
+
+    ' Tách lớp (context menu) moves the focused class onto a copy of its subject offer; Sao chép lớp copies the class
+    ' (named from the count of its subject's classes) with its session under a copy of the offer.
+    <Fact>
+    Public Sub TachLopAndSaoChep_PutTheClassUnderACopyOfItsSubject()
+        Dim d = Make()
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d)
+                frm.mnTachLop.PerformClick()
+                Assert.Equal({"TKB-TC.1:False"}, Classes(d, "l.Ten_lop_hp, l.ID_mon_tc = " & d(1)(2)))
+                Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & d(1)(0))))
+                Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_mon_tc = " & d(1)(2) & " WHERE ID_lop_tc = " & d(1)(3))
+                Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & d(1)(0) & " AND ID_mon_tc <> " & d(1)(2))
+                frm.btnReload.PerformClick()
+                Dim v = frm.bgrvDanhSach
+                v.FocusedRowHandle = 0
+                frm.btnSaoChepLopTinChi.PerformClick()
+                Assert.Equal({"TKB-TC.1", "TKB-TC02"}, Enumerable.Range(0, v.DataRowCount).Select(Function(i) CStr(v.GetRowCellValue(i, "Ten_lop_tc"))).OrderBy(Function(x) x))
+            End Using
+            Assert.Equal("Thông báo: Thành công  Ok", seen(1))
+            Assert.Equal({"TKB-TC.1:True:", "TKB-TC02:False:1,0,3,1,2"}, Classes(d, "l.Ten_lop_hp, l.ID_mon_tc = " & d(1)(2) & ", (SELECT CONCAT(Thu, ',', Tiet, ',', So_tiet, ',', Tu_tuan, ',', Den_tuan) FROM PLAN_SukiensTinChi_TC s WHERE s.ID_lop_tc = l.ID_lop_tc AND l.ID_lop_tc <> " & d(1)(3) & ")"))
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+
+    ' Xóa nhiều lớp deletes the ticked classes once confirmed, skipping (on Yes) those with students registered.
+    <Fact>
+    Public Sub XoaNhieuLop_DeletesTheTickedClassesWithoutStudents()
+        Dim d = Make()
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d)
+                Students(d)
+                frm.btnXoaNhieuLop.PerformClick()
+                Assert.Equal({"TKB-TC.1"}, Classes(d, "l.Ten_lop_hp"))
+                Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & d(1)(3))
+                frm.btnXoaNhieuLop.PerformClick()
+                Assert.Empty(Classes(d, "l.Ten_lop_hp"))
+                Assert.Equal(0, frm.bgrvDanhSach.DataRowCount)
+            End Using
+            Assert.Contains(seen, Function(x) x.Contains("Lớp TKB-TC.1 này đã có sinh viên đăng ký"))
+            Assert.Equal("Thành công: OK Thành công", seen.Last().Trim())
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+
+    ' Chia nhóm thực hành (bar item and context menu) adds practice groups under the focused theory class, with copies
+    ' of its sessions and its students dealt out in the order chosen (by student code, the dialog's first choice).
+    <Fact>
+    Public Sub ChiaNhomThucHanh_AddsPracticeGroupsWithTheClassSessionsAndStudents()
+        Dim d = Make()
+        Students(d)
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Drive(Of frmChiNhomTH)(seen, Sub(t)
+                                                                                         t.nuSoNhom.Value = Math.Max(2, t.mSo_nhom + 1)
+                                                                                         t.chkChoPhepSaoChepSuKien.Checked = True
+                                                                                         t.chkChoPhepSaoChepDangKy.Checked = True
+                                                                                         t.btnSave.PerformClick()
+                                                                                     End Sub)), frm = Open(d, False)
+                frm.btnChiaNhomThucHanh.PerformClick()
+                Dim v = frm.bgrvDanhSach
+                v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = d(1)(3))
+                frm.mnChiaNhomTH.PerformClick()
+            End Using
+            Assert.Empty(seen)
+            Dim who = "(SELECT STRING_AGG(h.Ma_sv, ',') FROM STU_DanhSachLopTinChi x JOIN STU_HoSoSinhVien h ON h.ID_sv = x.ID_sv WHERE x.ID_lop_tc = l.ID_lop_tc)"
+            Dim sk = "(SELECT CONCAT(COUNT(*), ',', MIN(So_tiet)) FROM PLAN_SukiensTinChi_TC s WHERE s.ID_lop_tc = l.ID_lop_tc)"
+            Assert.Equal({"TKB-TC.1:1:True:False:1,3:SV-G1,SV-G2", "TKB-TC.1 - N1:1:True:True:1,3:SV-G1", "TKB-TC.1 - N2:2:True:True:1,3:SV-G2", "TKB-TC.1 - N3:3:True:True:1,3:"},
+                         Classes(d, "l.Ten_lop_hp, l.STT_lop, l.ID_lop_lt = " & d(1)(3) & " OR l.ID_lop_tc = " & d(1)(3) & ", l.isThuc_hanh, " & sk & ", " & who))
         Finally
             Drop(d)
         End Try

@@ -96,6 +96,7 @@ Namespace ESS.Bussines
             Dim dt As DataTable = Q("SELECT s.ID, s.ID_lop_tc, l.ID_mon_tc, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, CASE WHEN l.isThuc_hanh = 1 THEN N'T.hành' ELSE N'L.Thuyết' END AS Tinh_chat, l.So_sv_max, l.So_sv_min, l.So_tiet_tuan, l.Lock_lop_tc, m.ID_co_so_dao_tao AS ID_co_so, CAST(0 AS BIT) AS Changed, CAST(0 AS BIT) AS isChangedHeSo, m.He_so, l.He_so_ngoai_gio, m.So_tin_chi_lt, m.So_tin_chi_th, l.Loai_lop, ISNULL(l.is_MienHoc, 0) AS Is_MienHoc, ISNULL(k.Hoc_tu_nguyen, 0) AS Tu_nguyen, ISNULL(sl.isLop_chat_luong_cao, 0) AS isLop_chat_luong_cao, l.So_tiet_tuan / 5 AS So_buoi_tuan, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, " &
                 "s.Thu, s.Tiet, s.So_tiet, s.Ca_hoc, s.ID_phong, p.So_phong, s.ID_cb, gv.Ho_ten, s.Tu_ngay, s.Den_ngay, s.Tu_tuan, s.Den_tuan, s.Loai_tiet, s.Da_xep_lich, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so, " &
+                "(SELECT COUNT(*) FROM PLAN_LopTinChi_TC g WHERE g.ID_lop_lt = l.ID_lop_tc AND g.ID_lop_tc <> l.ID_lop_tc) AS So_nhom, " &
                 "sl.ID_he, he.Ten_he, sl.Khoa_hoc, sl.ID_khoa, kh.Ten_khoa, cn.ID_nganh, ng.Ten_nganh, sl.ID_chuyen_nganh, cn.Chuyen_nganh, dm.ID_bm AS ID_BM, bm.Bo_mon, bm.ID_khoa AS ID_khoa_quan_ly, " &
                 "l.STT_lop AS idx_lop, m.So_tin_chi AS So_hoc_trinh, m.Ly_thuyet, m.Thuc_hanh, m.Bai_tap, m.Bai_tap_lon, ISNULL(m.Ly_thuyet,0) + ISNULL(m.Thuc_hanh,0) + ISNULL(m.Bai_tap,0) + ISNULL(m.Bai_tap_lon,0) AS Tong_tiet, " &
                 "m.Ky_hieu_lop_tc, l.Ten_lop_hp AS Ten_lop_tc, gv.Ho_ten AS Giao_vien, l.ID_cb2 AS ID_CB2, gv2.Ho_ten AS Giao_vien2, l.ID_cb3 AS ID_CB3, gv3.Ho_ten AS Giao_vien3, " &
@@ -364,7 +365,7 @@ Namespace ESS.Bussines
             Dim have As Integer = N(mdlDb.S("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_lop_lt = @l", P("@l", ID_lop_tc)))
             Dim mon As New MonTinChi_Bussines()
             Dim sv As List(Of String) = Q("SELECT d.ID_sv FROM STU_DanhSachLopTinChi d JOIN STU_HoSoSinhVien h ON h.ID_sv = d.ID_sv WHERE d.ID_lop_tc = @l AND ISNULL(d.Huy_dang_ky,0) = 0 ORDER BY " &
-                                           If(RuleOrderBy, "h.Ho_ten", "h.Ma_sv"), P("@l", ID_lop_tc)).Rows.Cast(Of DataRow).Select(Function(r) Str(r(0))).ToList
+                                           If(RuleOrderBy, "h.Ma_sv", "h.Ho_ten"), P("@l", ID_lop_tc)).Rows.Cast(Of DataRow).Select(Function(r) Str(r(0))).ToList
             For g As Integer = have + 1 To So_nhom
                 Dim th As New ESSLopTinChi With {.ID_mon_tc = lt.ID_mon_tc, .ID_lop_lt = ID_lop_tc, .isThuc_hanh = True, .Ten_lop_hp = lt.Ten_lop_hp & " - N" & g, .STT_lop = g,
                     .ID_lops = lt.ID_lops, .Tu_tuan = lt.Tu_tuan, .Den_tuan = lt.Den_tuan, .Tu_ngay = lt.Tu_ngay, .Den_ngay = lt.Den_ngay, .So_sv_max = If(So_nhom > 0, lt.So_sv_max \ So_nhom + 1, 0)}
