@@ -22,11 +22,11 @@ Public Class ClassOpeningTests
     Private Const Sv1 As String = "00000000-0000-0000-0000-00000000f1a1", Sv2 As String = "00000000-0000-0000-0000-00000000f1a2"
 
     ' Two students of the class TKB-L1 registered in the fixture's credit class: SV-G1 Trần Bình, SV-G2 Lê An.
-    Private Shared Sub Students(d As Integer()())
+    Private Shared Sub Students(d As Integer()(), Optional register As Boolean = True)
         For Each s In {(Sv1, "SV-G1", "Trần Bình"), (Sv2, "SV-G2", "Lê An")}
             Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & s.Item1 & "', N'" & s.Item2 & "', N'" & s.Item3 & "')")
             Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & s.Item1 & "', " & d(0)(4) & ", 0)")
-            Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'" & s.Item1 & "', " & d(1)(3) & ", 1, 0, 0, 0)")
+            If register Then Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'" & s.Item1 & "', " & d(1)(3) & ", 1, 0, 0, 0)")
         Next
     End Sub
 
@@ -43,7 +43,8 @@ Public Class ClassOpeningTests
         Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & ")")
         Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky)
         Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & d(0)(4))
-        Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Noi_dung LIKE N'%ID_mon_tc=" & d(1)(2) & " %' OR Noi_dung LIKE N'%ID_lop_tc: " & d(1)(3) & "'")
+        Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Noi_dung LIKE N'%ID_mon_tc=" & d(1)(2) & " %' OR Noi_dung LIKE N'%ID_lop_tc: " & d(1)(3) & "' OR Noi_dung LIKE N'%ID_lop_tc =" & d(1)(3) & "'")
+        Connect.Execute("DELETE FROM Log_DangKy_TC WHERE ID_sv IN (N'" & Sv1 & "', N'" & Sv2 & "')")
         Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & d(2)(0))
         Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & d(2)(0))
         Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & d(2)(1))
@@ -207,6 +208,71 @@ Public Class ClassOpeningTests
                          Classes(d, "l.Ten_lop_hp, l.STT_lop, l.ID_lop_lt = " & d(1)(3) & " OR l.ID_lop_tc = " & d(1)(3) & ", l.isThuc_hanh, " & sk & ", " & who))
         Finally
             Drop(d)
+        End Try
+    End Sub
+    ' A lecturer dragged onto the class and a room dropped on its room cell become (once confirmed) the class's and its
+    ' sessions' lecturer and room.
+    <Fact>
+    Public Sub DragLecturerAndRoom_AssignsThemToTheClassAndItsSessions()
+        Dim d = Make()
+        Const gv As String = "00000000-0000-0000-0000-00000000f1c1"
+        Connect.Execute("UPDATE dmMonHoc SET ID_bm = 9072 WHERE ID_mon = " & d(1)(1))
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'" & gv & "', N'GV-G', N'Giảng viên kéo', 9072, 1)")
+        Dim ph = CInt(Connect.ExecuteScalar("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'P-KEO', 60) SELECT @@IDENTITY"))
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d, False)
+                Dim host = frm.grcDanhSach.Controls.OfType(Of DataGridView)().First()
+                Dim dropOn = Sub(field As String, row As DataRow)
+                                 Dim col = host.Columns(frm.bgrvDanhSach.Columns.ColumnByFieldName(field).Name)
+                                 host.FirstDisplayedScrollingColumnIndex = col.Index
+                                 Dim cell = host.GetCellDisplayRectangle(col.Index, host.Rows.Count - 1, False)
+                                 Dim pt = host.PointToScreen(New Point(cell.X + 2, cell.Y + 2))
+                                 GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach,
+                                     {New DragEventArgs(New DataObject(row), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+                             End Sub
+                dropOn("Ten_lop_tc", CType(frm.grcGiaoVien.DataSource, DataTable).Select("ID_cb = '" & gv & "'").Single())
+                dropOn("Ten_phong", CType(frm.grcPhongHoc.DataSource, DataTable).Select("ID_phong = " & ph).Single())
+                Assert.Equal({"Giảng viên kéo", "P-KEO"}, {"Ho_ten", "Ten_phong"}.Select(Function(c) CStr(frm.bgrvDanhSach.GetRowCellValue(0, c))))
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal(gv & ":" & ph & ":" & gv & ":" & ph, String.Join(":", Connect.SelectTable("SELECT l.ID_cb, l.ID_phong, s.ID_cb, s.ID_phong FROM PLAN_LopTinChi_TC l JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE l.ID_lop_tc = " & d(1)(3)).Rows(0).ItemArray))
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & ph)
+        End Try
+    End Sub
+
+    ' Đăng ký tự động registers the students studying in the ticked class's administrative classes; the checked run
+    ' lists those failing a check (here a student on leave) for the user, who may register them anyway.
+    <Fact>
+    Public Sub DangKyTuDong_RegistersTheStudentsOfTheClassScope()
+        Dim d = Make()
+        Students(d, False)
+        Dim tt = Connect.SelectTable("SELECT ID_tt FROM dmTrangThaiHoc WHERE ID_tt = 0").Rows.Count = 0
+        If tt Then Connect.Execute("INSERT INTO dmTrangThaiHoc (ID_tt, Trang_thai) VALUES (0, N'Đang học')")
+        Connect.Execute("INSERT INTO dmTrangThaiHoc (ID_tt, Trang_thai) VALUES (9073, N'Tạm dừng thử')")
+        Dim seen As New List(Of String), warned As New List(Of String)
+        Dim registered = Function() Connect.SelectTable("SELECT h.Ma_sv FROM STU_DanhSachLopTinChi x JOIN STU_HoSoSinhVien h ON h.ID_sv = x.ID_sv WHERE x.Duyet = 1 AND x.ID_lop_tc = " & d(1)(3) & " ORDER BY 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToList()
+        Try
+            Using answer As New TimetableGridTests.Modals(Drive(Of lorlaVia_DanhSachImportWarning)(seen, Sub(w)
+                                                                                                            warned.AddRange(Enumerable.Range(0, w.grvDanhSach.DataRowCount).Select(Function(i) CStr(w.grvDanhSach.GetRowCellValue(i, "Ma_sv")) & ": " & CStr(w.grvDanhSach.GetRowCellValue(i, "Dien_giai"))))
+                                                                                                            w.chkCheckAll.Checked = True
+                                                                                                            w.btnDuyet.PerformClick()
+                                                                                                        End Sub)), frm = Open(d)
+                frm.btnDangKyTuDongChoSinhVien.PerformClick()
+                Assert.Equal({"SV-G1", "SV-G2"}, registered())
+                Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & d(1)(3))
+                Connect.Execute("UPDATE STU_DanhSach SET Trang_thai = 9073 WHERE ID_sv = N'" & Sv2 & "'")
+                frm.btnDangKyTuDongChoSinhVienCoKiemDuyet.PerformClick()
+            End Using
+            Assert.Equal({"SV-G2: Sinh viên này đang trạng thái: Tạm dừng thử"}, warned)
+            Assert.Equal({"SV-G1", "SV-G2"}, registered())
+            Assert.Equal({"Thông báo: Thành công  Ok", "Thông báo: OK Hoàn thành!!"}, seen)
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM dmTrangThaiHoc WHERE ID_tt = 9073" & If(tt, " OR ID_tt = 0", ""))
         End Try
     End Sub
 End Class
