@@ -15,7 +15,7 @@ Public Class ClassOpeningTests
         Dim cn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành mở lớp') SELECT @@IDENTITY"))
         Dim dt = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh) VALUES (" & ids(3) & ", 0, 2091, " & cn & ") SELECT @@IDENTITY"))
         Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, So_hoc_trinh, Ly_thuyet, Thuc_hanh, Ky_thu) VALUES (" & dt & ", " & tc(1) & ", 2, 30, 0, 1)")
-        Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
+        Connect.Execute("UPDATE STU_Lop SET ID_khoa = 0, ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
         Return New Integer()() {ids, tc, New Integer() {dt, cn}}
     End Function
 
@@ -32,6 +32,8 @@ Public Class ClassOpeningTests
 
     ' Removes the fixture and every subject offer, class and session the jobs added to its period.
     Private Shared Sub Drop(d As Integer()())
+        Shown.ForEach(Sub(f) f.Dispose())
+        Shown.Clear()
         Dim ky = d(1)(0)
         Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_mon_tc = " & d(1)(2) & " WHERE ID_lop_tc = " & d(1)(3))
         Dim lops = "(SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & "))"
@@ -82,10 +84,14 @@ Public Class ClassOpeningTests
         Return b IsNot Nothing
     End Function
 
+    ' The dialogs answered, disposed by Drop (the screen leaves them to Mono's finalizer, which may then abort the run).
+    Private Shared ReadOnly Shown As New List(Of Form)
+
     ' Answers the dialog of type T with act (its faults recorded, so that the run goes on) and message boxes with Yes.
     Private Shared Function Drive(Of T As Form)(seen As List(Of String), act As Action(Of T)) As Func(Of Form, Boolean)
         Return Function(f)
                    If Not TypeOf f Is T Then Return Yes(seen, f)
+                   Shown.Add(f)
                    Try
                        act(DirectCast(f, T))
                    Catch ex As Exception
@@ -273,6 +279,64 @@ Public Class ClassOpeningTests
         Finally
             Drop(d)
             Connect.Execute("DELETE FROM dmTrangThaiHoc WHERE ID_tt = 9073" & If(tt, " OR ID_tt = 0", ""))
+        End Try
+    End Sub
+    ' Quét cập nhật giáo viên / phòng theo lịch give the ticked class its first placed session's lecturer and room; Cập
+    ' nhật giáo viên cho sự kiện gives its sessions the lecturer set on the class row; Chuẩn hóa phạm vi makes the
+    ' subject's registration scope that of most of its registered students.
+    <Fact>
+    Public Sub LecturerRoomAndScopeScans_CopyBetweenTheClassAndItsSessions()
+        Dim d = Make()
+        Students(d)
+        Const gvA As String = "00000000-0000-0000-0000-00000000f1c2", gvB As String = "00000000-0000-0000-0000-00000000f1c3"
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & gvA & "' WHERE ID_lop_tc = " & d(1)(3))
+        Dim seen As New List(Of String)
+        Dim cls = Function() String.Join(":", Connect.SelectTable("SELECT l.ID_cb, l.ID_phong, s.ID_cb FROM PLAN_LopTinChi_TC l JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE l.ID_lop_tc = " & d(1)(3)).Rows(0).ItemArray)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d)
+                frm.btnQuetUpdateGiaoVienGiangDayTheoLich.PerformClick()
+                frm.btnQuetUpdatePhongHocTheoLich.PerformClick()
+                Assert.Equal(gvA & ":" & d(1)(4) & ":" & gvA, cls())
+                frm.bgrvDanhSach.SetRowCellValue(frm.bgrvDanhSach.FocusedRowHandle, "ID_cb", gvB)
+                frm.btnCapNhatGiaoVienChoSuKien.PerformClick()
+                Assert.Equal(gvB & ":" & d(1)(4) & ":" & gvB, cls())
+                frm.btnChuanHoaPhamViMonTinChi.PerformClick()
+            End Using
+            Assert.Equal(d(0)(3) & ":0:2091:" & d(2)(1), String.Join(":", Connect.SelectTable("SELECT ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & d(1)(2)).Rows.Cast(Of DataRow)().Single().ItemArray))
+            Assert.Equal({5, 4}, {seen.Count, seen.Where(Function(x) x.Contains("Hoàn thành")).Count()})
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+
+    ' In the scope tab, Thêm phạm vi opens the focused class to the administrative class focused among the others and
+    ' Bỏ phạm vi takes one back.
+    <Fact>
+    Public Sub PhamVi_AddsAndRemovesTheClassesAdministrativeClasses()
+        Dim d = Make()
+        Dim l2 = CInt(Connect.ExecuteScalar("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong, ID_chuyen_nganh) VALUES (N'TKB-L2', " & d(0)(3) & ", 2091, 0, " & d(2)(1) & ") SELECT @@IDENTITY"))
+        Dim scope = Function() CStr(Connect.ExecuteScalar("SELECT ID_lops FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & d(1)(3)))
+        Try
+            Using answer As New TimetableGridTests.Modals(), frm = Open(d, False)
+                frm.tabGiaoVien.SelectedPage = frm.tab_phamvi
+                frm.bgrvDanhSach.FocusedRowHandle = 0
+                Dim press = Sub(view As DevExpress.XtraGrid.Views.Grid.GridView, column As DevExpress.XtraGrid.Columns.GridColumn, lop As String)
+                                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = lop)
+                                view.FocusedColumn = column
+                                view.ShowEditor()
+                                Dim edit = CType(view.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+                                edit.PerformButtonClick(edit.Properties.Buttons(0))
+                            End Sub
+                press(frm.grvDaoTaoChuaChon, frm.GridColumn27, "TKB-L2")
+                Assert.Equal(l2 & "," & d(0)(4), scope())
+                press(frm.grvDaoTao, frm.GridColumn15, "TKB-L1")
+                Assert.Equal(CStr(l2), scope())
+                Assert.Equal({"TKB-L2"}, Enumerable.Range(0, frm.grvDaoTao.DataRowCount).Select(Function(i) CStr(frm.grvDaoTao.GetRowCellValue(i, "Ten_lop"))))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & l2)
         End Try
     End Sub
 End Class
