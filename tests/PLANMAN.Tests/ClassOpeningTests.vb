@@ -339,4 +339,27 @@ Public Class ClassOpeningTests
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & l2)
         End Try
     End Sub
+    ' Kiểm tra sự kiện shows the focused class's sessions; Thêm sự kiện (focused class) and Thêm sự kiện chung (ticked
+    ' classes) add, once the weeks, periods and sessions a week are typed (here the defaults), unplaced sessions in the
+    ' class's room with its lecturer.
+    <Fact>
+    Public Sub ThemSuKien_AddsUnplacedSessionsToTheClass()
+        Dim d = Make()
+        Const gv As String = "00000000-0000-0000-0000-00000000f1c4"
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & gv & "' WHERE ID_lop_tc = " & d(1)(3))
+        Dim seen As New List(Of String), shown As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Drive(Of lorlaVia_ViewTkbLop)(seen, Sub(f) shown.AddRange(CType(f.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().SelectMany(Function(r) r.ItemArray.Select(Function(x) Convert.ToString(x)).Where(Function(x) x.Contains("Phòng")))))), frm = Open(d)
+                frm.btnKiemTraSuKien.PerformClick()
+                frm.btnThemSuKien.PerformClick()
+                frm.btnThemSuKienChungChoNhieuLopTinChi.PerformClick()
+            End Using
+            Assert.Equal({"Môn tín chỉ TKB" & vbCrLf & "Phòng: P-TKB" & vbCrLf & "Tiết: 1-3" & vbCrLf & "Tuần : 1-2" & vbCrLf & "GV: "}, shown)
+            Assert.Equal({"Xác nhận", "Nhập", "Nhập", "Nhập", "Xác nhận", "Nhập", "Nhập", "Nhập", "Thông báo"}, seen.Select(Function(x) x.Split(":"c)(0)))
+            Assert.Equal({"-1:-1:5:1:2:" & d(1)(4) & ":" & gv, "-1:-1:5:1:2:" & d(1)(4) & ":" & gv, "1:0:3:1:2:" & d(1)(4) & ":" & gv},
+                         Connect.SelectTable("SELECT Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, ID_phong, ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & d(1)(3) & " ORDER BY Thu, ID").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)))
+        Finally
+            Drop(d)
+        End Try
+    End Sub
 End Class
