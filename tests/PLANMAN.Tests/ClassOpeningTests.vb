@@ -101,15 +101,17 @@ Public Class ClassOpeningTests
                End Function
     End Function
 
-    ' Tạo lớp tín chỉ: in its dialog the subject of the programme is ticked and loaded, its session given a day and
-    ' the period's weeks; saving adds the subject offer, its class and the session, and the list shows the class.
+    ' Tạo lớp tín chỉ (and the context menu's Thêm lớp, here with a name prefix): in its dialog the subject of the
+    ' programme is ticked and loaded, its session given a day and the period's weeks; saving adds the subject offer, its
+    ' class and the session, and the list shows the class.
     <Fact>
     Public Sub TaoLopTinChi_AddsTheTickedSubjectsClassWithItsSession()
         Dim d = Make()
-        Dim seen As New List(Of String)
+        Dim seen As New List(Of String), prefix = ""
         Try
             Using answer As New TimetableGridTests.Modals(Drive(Of lorlaVia_ThemLopTinChi)(seen, Sub(t)
                                                                                                   t.luID_he.EditValue = d(0)(3)
+                                                                                                  t.txtTienToLopTc.Text = prefix
                                                                                                   t.luMonHoc.ShowPopup()
                                                                                                   Dim m = t.grvMonHoc
                                                                                                   m.SelectRow(Enumerable.Range(0, m.DataRowCount).Single(Function(i) CInt(m.GetRowCellValue(i, "ID_mon")) = d(1)(1)))
@@ -126,15 +128,18 @@ Public Class ClassOpeningTests
                                                                                                   t.btnLuu.PerformClick()
                                                                                               End Sub)), frm = Open(d, False)
                 frm.btnTaoLopTinChi.PerformClick()
-                Assert.Contains("TKB-TC 1", Enumerable.Range(0, frm.bgrvDanhSach.DataRowCount).Select(Function(i) CStr(frm.bgrvDanhSach.GetRowCellValue(i, "Ten_lop_tc"))))
+                prefix = "B-"
+                frm.mnThemLop.PerformClick()
+                Assert.Equal({"B-TKB-TC 1", "TKB-TC 1", "TKB-TC.1"}, Enumerable.Range(0, frm.bgrvDanhSach.DataRowCount).Select(Function(i) CStr(frm.bgrvDanhSach.GetRowCellValue(i, "Ten_lop_tc"))).OrderBy(Function(x) x))
             End Using
-            Assert.Equal({"Thông báo: OK Hoàn thành"}, seen)
-            Dim r = Connect.SelectTable("SELECT m.So_tin_chi, m.Ly_thuyet, l.Tu_tuan, l.Den_tuan, s.Thu, s.Tiet, s.Tu_tuan, s.Den_tuan FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp = N'TKB-TC 1'")
-            Assert.Equal("2:30:1:2:2:0:1:2", String.Join(":", r.Rows.Cast(Of DataRow)().Single().ItemArray))
+            Assert.Equal({"Thông báo: OK Hoàn thành", "Thông báo: OK Hoàn thành"}, seen)
+            Dim r = Connect.SelectTable("SELECT l.Ten_lop_hp, m.So_tin_chi, m.Ly_thuyet, l.Tu_tuan, l.Den_tuan, s.Thu, s.Tiet, s.Tu_tuan, s.Den_tuan FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp LIKE N'%TKB-TC 1' ORDER BY 1")
+            Assert.Equal({"B-TKB-TC 1:2:30:1:2:2:0:1:2", "TKB-TC 1:2:30:1:2:2:0:1:2"}, r.Rows.Cast(Of DataRow)().Select(Function(x) String.Join(":", x.ItemArray)))
         Finally
             Drop(d)
         End Try
     End Sub
+
     ' The rows of table (a query's columns joined by ":") of the classes of the fixture's period, by class name.
     Private Shared Function Classes(d As Integer()(), cols As String) As List(Of String)
         Return Connect.SelectTable("SELECT " & cols & " FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " ORDER BY l.Ten_lop_hp").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)).ToList()
