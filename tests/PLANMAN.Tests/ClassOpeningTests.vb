@@ -255,14 +255,20 @@ Public Class ClassOpeningTests
         End Try
     End Sub
 
+    ' The status "studying" (0) that registration requires, when not there yet; returns whether it was added.
+    Private Shared Function Studying() As Boolean
+        If Connect.SelectTable("SELECT ID_tt FROM dmTrangThaiHoc WHERE ID_tt = 0").Rows.Count > 0 Then Return False
+        Connect.Execute("INSERT INTO dmTrangThaiHoc (ID_tt, Trang_thai) VALUES (0, N'Đang học')")
+        Return True
+    End Function
+
     ' Đăng ký tự động registers the students studying in the ticked class's administrative classes; the checked run
     ' lists those failing a check (here a student on leave) for the user, who may register them anyway.
     <Fact>
     Public Sub DangKyTuDong_RegistersTheStudentsOfTheClassScope()
         Dim d = Make()
         Students(d, False)
-        Dim tt = Connect.SelectTable("SELECT ID_tt FROM dmTrangThaiHoc WHERE ID_tt = 0").Rows.Count = 0
-        If tt Then Connect.Execute("INSERT INTO dmTrangThaiHoc (ID_tt, Trang_thai) VALUES (0, N'Đang học')")
+        Dim tt = Studying()
         Connect.Execute("INSERT INTO dmTrangThaiHoc (ID_tt, Trang_thai) VALUES (9073, N'Tạm dừng thử')")
         Dim seen As New List(Of String), warned As New List(Of String)
         Dim registered = Function() Connect.SelectTable("SELECT h.Ma_sv FROM STU_DanhSachLopTinChi x JOIN STU_HoSoSinhVien h ON h.ID_sv = x.ID_sv WHERE x.Duyet = 1 AND x.ID_lop_tc = " & d(1)(3) & " ORDER BY 1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToList()
@@ -365,6 +371,42 @@ Public Class ClassOpeningTests
                          Connect.SelectTable("SELECT Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, ID_phong, ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & d(1)(3) & " ORDER BY Thu, ID").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)))
         Finally
             Drop(d)
+        End Try
+    End Sub
+    ' Đăng ký tự động lớp thực hành registers the students of the theory class's scope in the ticked practice groups by
+    ' their group (for a subject outside the specialty knowledge block, the non-specialty group): group n gets the
+    ' students of group n.
+    <Fact>
+    Public Sub DangKyTuDongLopThucHanh_RegistersEachStudentGroupInItsPracticeGroup()
+        Dim d = Make()
+        Students(d, False)
+        Dim tt = Studying()
+        Dim kt = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_ChuongTrinhDaoTaoKienThuc (Ten_kien_thuc) VALUES (N'Chuyên ngành thử') SELECT @@IDENTITY"))
+        Connect.Execute("UPDATE PLAN_ChuongTrinhDaoTaoChiTiet SET Kien_thuc = " & kt & " WHERE ID_dt = " & d(2)(0))
+        Connect.Execute("UPDATE STU_Lop SET ID_dt = " & d(2)(0) & " WHERE ID_lop = " & d(0)(4))
+        Connect.Execute("UPDATE STU_DanhSach SET ToKhongChuyenNganh = CASE ID_sv WHEN N'" & Sv1 & "' THEN 1 ELSE 2 END WHERE ID_lop = " & d(0)(4))
+        Dim groups As New List(Of Integer)
+        For g = 1 To 2
+            groups.Add(CInt(Connect.ExecuteScalar("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & d(1)(2) & ", N'TKB-TC.1 - N" & g & "', N'" & d(0)(4) & "', " & g & ", 0, 1, " & d(1)(3) & ") SELECT @@IDENTITY")))
+            Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & groups.Last() & ", -1, -1, 2, 1, 2)")
+        Next
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d, False)
+                frm.chkHienThiLopThucHanh.Checked = True
+                frm.btnReload.PerformClick()
+                Dim v = frm.bgrvDanhSach
+                For i = 0 To v.DataRowCount - 1
+                    v.SetRowCellValue(i, "Chon", groups.Contains(CInt(v.GetRowCellValue(i, "ID_lop_tc"))))
+                Next
+                frm.btnDangKyTuDongChoSinhVienLopThucHanh.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: OK Thành công"}, seen)
+            Assert.Equal({"TKB-TC.1 - N1:SV-G1", "TKB-TC.1 - N2:SV-G2"}, Connect.SelectTable("SELECT l.Ten_lop_hp, h.Ma_sv FROM STU_DanhSachLopTinChi x JOIN STU_HoSoSinhVien h ON h.ID_sv = x.ID_sv JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = x.ID_lop_tc WHERE x.Duyet = 1 AND l.ID_lop_lt = " & d(1)(3) & " ORDER BY 1").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)))
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoKienThuc WHERE ID_kien_thuc = " & kt)
+            If tt Then Connect.Execute("DELETE FROM dmTrangThaiHoc WHERE ID_tt = 0")
         End Try
     End Sub
 End Class
