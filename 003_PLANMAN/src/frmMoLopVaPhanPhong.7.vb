@@ -55,7 +55,7 @@ Partial Public Class frmMoLopVaPhanPhong
                         Return
                     Else
                         If MessageBox.Show("Số tín chỉ này lệch theo chương trình đào tạo, bạn muốn cật nhập theo không ?", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                            Connect.Execute("UPDATE PLAN_MonTinChi_TC SET So_tin_chi=" & So_hoc_trinh & " WHERE ID_mon_tc=" & ID_mon_tc)
+                            Connect.Execute("UPDATE PLAN_MonTinChi_TC SET So_tin_chi=" & dt1.Rows(0)(0) & " WHERE ID_mon_tc=" & ID_mon_tc)
                             Thongbao("Thành công", vbInformation, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
                         End If
                     End If
@@ -124,7 +124,7 @@ Partial Public Class frmMoLopVaPhanPhong
                     If So_hoc_trinh = dt1.Rows(0)(0) Then
                         Return ""
                     Else
-                        Connect.Execute("UPDATE PLAN_MonTinChi_TC SET So_tin_chi=" & So_hoc_trinh & " WHERE ID_mon_tc=" & ID_mon_tc)
+                        Connect.Execute("UPDATE PLAN_MonTinChi_TC SET So_tin_chi=" & dt1.Rows(0)(0) & " WHERE ID_mon_tc=" & ID_mon_tc)
                         Return ""
                     End If
                 Else

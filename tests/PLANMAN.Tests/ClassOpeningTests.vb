@@ -409,4 +409,32 @@ Public Class ClassOpeningTests
             If tt Then Connect.Execute("DELETE FROM dmTrangThaiHoc WHERE ID_tt = 0")
         End Try
     End Sub
+    ' The checks against the programme (2 credits, 30 + 0 periods) and the subject plan (20 + 10 periods) of the class's
+    ' administrative class: Kiểm tra số tín chỉ (focused class, confirmed) and Kiểm tra tín chỉ toàn bộ (every class)
+    ' take the programme's credits, the period checks of the ticked classes the plan's or the programme's periods.
+    <Fact>
+    Public Sub KiemTra_TakeTheCreditsAndPeriodsOfTheProgrammeOrPlan()
+        Dim d = Make()
+        Connect.Execute("UPDATE STU_Lop SET ID_dt = " & d(2)(0) & " WHERE ID_lop = " & d(0)(4))
+        Connect.Execute("UPDATE PLAN_MonTinChi_TC SET So_tin_chi = 1 WHERE ID_mon_tc = " & d(1)(2))
+        Connect.Execute("INSERT INTO PLAN_KeHoachMon (Hoc_ky, Nam_hoc, ID_lop, ID_mon, Ly_thuyet, Thuc_hanh) VALUES (1, N'2031-2032', " & d(0)(4) & ", " & d(1)(1) & ", 20, 10)")
+        Dim seen As New List(Of String), states As New List(Of String)
+        Dim state = Sub() states.Add(String.Join(":", Connect.SelectTable("SELECT So_tin_chi, Ly_thuyet, Thuc_hanh FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & d(1)(2)).Rows(0).ItemArray))
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d)
+                For Each b In {frm.btnKiemTraSoTinChi, frm.btnKiemTraSoTietVoiKeHoachMon, frm.btnKiemTraTinhDungDanTongTietVoiChuongTrinhDaoTao}
+                    b.PerformClick()
+                    state()
+                Next
+                Connect.Execute("UPDATE PLAN_MonTinChi_TC SET So_tin_chi = 3 WHERE ID_mon_tc = " & d(1)(2))
+                frm.btnReload.PerformClick()
+                frm.btnKiemTraTinChiToanBo.PerformClick()
+                state()
+            End Using
+            Assert.Equal({"2::", "2:20:10", "2:30:0", "2:30:0"}, states)
+            Assert.Equal({"Thành công", "Thành công: 1", "Thành công: 1", "Thành công"}, seen.Where(Function(x) x.Contains("Thành công")).Select(Function(x) x.Substring(x.IndexOf("Thành công")).Split(ChrW(10))(0).Replace("  Ok", "").Trim()))
+        Finally
+            Drop(d)
+        End Try
+    End Sub
 End Class
