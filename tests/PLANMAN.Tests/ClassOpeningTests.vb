@@ -374,8 +374,8 @@ Public Class ClassOpeningTests
         End Try
     End Sub
     ' Đăng ký tự động lớp thực hành registers the students of the theory class's scope in the ticked practice groups by
-    ' their group (for a subject outside the specialty knowledge block, the non-specialty group): group n gets the
-    ' students of group n.
+    ' their group (specialty or not, by the subject's knowledge block; both alike here): group n gets the students of
+    ' group n.
     <Fact>
     Public Sub DangKyTuDongLopThucHanh_RegistersEachStudentGroupInItsPracticeGroup()
         Dim d = Make()
@@ -384,7 +384,7 @@ Public Class ClassOpeningTests
         Dim kt = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_ChuongTrinhDaoTaoKienThuc (Ten_kien_thuc) VALUES (N'Chuyên ngành thử') SELECT @@IDENTITY"))
         Connect.Execute("UPDATE PLAN_ChuongTrinhDaoTaoChiTiet SET Kien_thuc = " & kt & " WHERE ID_dt = " & d(2)(0))
         Connect.Execute("UPDATE STU_Lop SET ID_dt = " & d(2)(0) & " WHERE ID_lop = " & d(0)(4))
-        Connect.Execute("UPDATE STU_DanhSach SET ToKhongChuyenNganh = CASE ID_sv WHEN N'" & Sv1 & "' THEN 1 ELSE 2 END WHERE ID_lop = " & d(0)(4))
+        Connect.Execute("UPDATE STU_DanhSach SET ToKhongChuyenNganh = CASE ID_sv WHEN N'" & Sv1 & "' THEN 1 ELSE 2 END, ToChuyenNganh = CASE ID_sv WHEN N'" & Sv1 & "' THEN 1 ELSE 2 END WHERE ID_lop = " & d(0)(4))
         Dim groups As New List(Of Integer)
         For g = 1 To 2
             groups.Add(CInt(Connect.ExecuteScalar("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & d(1)(2) & ", N'TKB-TC.1 - N" & g & "', N'" & d(0)(4) & "', " & g & ", 0, 1, " & d(1)(3) & ") SELECT @@IDENTITY")))
