@@ -84,6 +84,23 @@ Public Class ClassOpeningTests
         Return b IsNot Nothing
     End Function
 
+    ' Types the next of typed into an input box and saves a save dialog to file; other boxes are answered Yes.
+    Private Shared Function Typing(seen As List(Of String), typed As Queue(Of String), file As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+                   Dim box = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   Dim text = all.OfType(Of TextBox)().FirstOrDefault()
+                   If box IsNot Nothing Then
+                       box.Text = file
+                   ElseIf text IsNot Nothing AndAlso f.Text = "Nhập" AndAlso typed.Count > 0 Then
+                       text.Text = typed.Dequeue()
+                   End If
+                   If box Is Nothing Then Return Yes(seen, f)
+                   all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
+                   Return True
+               End Function
+    End Function
+
     ' The dialogs answered, disposed by Drop (the screen leaves them to Mono's finalizer, which may then abort the run).
     Private Shared ReadOnly Shown As New List(Of Form)
 
@@ -435,6 +452,32 @@ Public Class ClassOpeningTests
             Assert.Equal({"Thành công", "Thành công: 1", "Thành công: 1", "Thành công"}, seen.Where(Function(x) x.Contains("Thành công")).Select(Function(x) x.Substring(x.IndexOf("Thành công")).Split(ChrW(10))(0).Replace("  Ok", "").Trim()))
         Finally
             Drop(d)
+        End Try
+    End Sub
+    ' Chuyển lớp sang môn khác (typed subject code and periods) moves the ticked classes onto an offer of that subject
+    ' and writes the outcome of each class to a workbook.
+    <Fact>
+    Public Sub ChuyenLopSangMonKhac_MovesTheTickedClassesToTheTypedSubject()
+        Dim d = Make()
+        Dim mon = CInt(Connect.ExecuteScalar("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TKB-MOI', N'Môn mới', 3) SELECT @@IDENTITY"))
+        Connect.Execute("UPDATE PLAN_MonTinChi_TC SET ID_co_so_dao_tao = 0 WHERE ID_mon_tc = " & d(1)(2))
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "G-ChuyenMon.xlsx")
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Typing(seen, New Queue(Of String)({"TKB-MOI", "15", "15"}), file)), frm = Open(d)
+                frm.btnChuyenCacLopTinChiSangMonKhac.PerformClick()
+            End Using
+            Assert.Equal(mon & ":TKB-MOI:3:15:15:0", String.Join(":", Connect.SelectTable("SELECT m.ID_mon, m.Ky_hieu_lop_tc, m.So_tin_chi, m.Ly_thuyet, m.Thuc_hanh, m.Ky_dang_ky - " & d(1)(0) & " FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE l.ID_lop_tc = " & d(1)(3)).Rows(0).ItemArray))
+            Using book As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim cells = book.Workbook.Worksheets.Single().Cells.Select(Function(c) c.Text).ToList()
+                Assert.Contains("TKB-TC.1", cells)
+                Assert.Contains("Thành công", cells)
+            End Using
+        Finally
+            Drop(d)
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & d(1)(3))
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
         End Try
     End Sub
 End Class
