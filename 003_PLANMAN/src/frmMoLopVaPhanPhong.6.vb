@@ -160,7 +160,7 @@ Partial Public Class frmMoLopVaPhanPhong
                 ' Boolean.ToString writes the text "True" or "False" into lock_ds_lop.
                 Dim sSQL As String = "Update plan_hockydangky_tc SET lock_ds_lop='" & mcheckLock.ToString & "' WHERE Ky_dang_ky=" & mKy_dang_ky
                 Connect.Execute(sSQL)
-                SaveLog(LoaiSuKien.Sua, gobjUser.UserName & IIf(mcheckLock, " mở khóa", " khóa") & " dữ liệu lớp tín chỉ.")
+                SaveLog(LoaiSuKien.Sua, gobjUser.UserName & IIf(mcheckLock, " khóa", " mở khóa") & " dữ liệu lớp tín chỉ.")
 
 
                 Dim params As New NotificationParam
@@ -170,8 +170,8 @@ Partial Public Class frmMoLopVaPhanPhong
 
                 'gửi thông báo
                 Dim _noti As New Notification
-                _noti.Tieu_de = IIf(mcheckLock, "Mở khóa", "Khóa") & " thời khoá biểu"
-                _noti.Noi_dung = String.Format("Thời khoá biểu học kỳ {0} năm học {1} đợt {2} đã được quản trị {3}.", cmbHocKy.Text, cmbNamHoc.Text, luDot.Text, IIf(mcheckLock, "mở khóa", "khóa"))
+                _noti.Tieu_de = IIf(mcheckLock, "Khóa", "Mở khóa") & " thời khoá biểu"
+                _noti.Noi_dung = String.Format("Thời khoá biểu học kỳ {0} năm học {1} đợt {2} đã được quản trị {3}.", cmbHocKy.Text, cmbNamHoc.Text, luDot.Text, IIf(mcheckLock, "khóa", "mở khóa"))
                 _noti.Url = ESS.Objects.Url.App_TKB
                 _noti.Param = Newtonsoft.Json.JsonConvert.SerializeObject(params)
                 ' Teachers are only added as receivers when the notification insert returned a

@@ -37,6 +37,7 @@ Public Class ClassOpeningTests
         Dim ky = d(1)(0)
         Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_mon_tc = " & d(1)(2) & " WHERE ID_lop_tc = " & d(1)(3))
         Dim lops = "(SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & "))"
+        Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Noi_dung LIKE N'%ID_mon_tc=" & d(1)(2) & " %' OR Noi_dung LIKE N'%ID_lop_tc: " & d(1)(3) & "' OR EXISTS (SELECT * FROM PLAN_LopTinChi_TC l WHERE l.ID_lop_tc IN " & lops & " AND (Noi_dung LIKE CONCAT(N'%ID_lop_tc: ', l.ID_lop_tc) OR Noi_dung LIKE CONCAT(N'%ID_lop_tc =', l.ID_lop_tc)))")
         Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc IN " & lops)
         Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & d(0)(4))
         Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv IN (N'" & Sv1 & "', N'" & Sv2 & "')")
@@ -45,7 +46,6 @@ Public Class ClassOpeningTests
         Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & ")")
         Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky)
         Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & d(0)(4))
-        Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Noi_dung LIKE N'%ID_mon_tc=" & d(1)(2) & " %' OR Noi_dung LIKE N'%ID_lop_tc: " & d(1)(3) & "' OR Noi_dung LIKE N'%ID_lop_tc =" & d(1)(3) & "'")
         Connect.Execute("DELETE FROM Log_DangKy_TC WHERE ID_sv IN (N'" & Sv1 & "', N'" & Sv2 & "')")
         Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & d(2)(0))
         Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & d(2)(0))
@@ -478,6 +478,30 @@ Public Class ClassOpeningTests
             IO.File.Delete(file)
             Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & d(1)(3))
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+        End Try
+    End Sub
+    ' Khóa (admin, confirmed) locks the period's classes, tells every lecturer so, and turns into Mở khóa, which only the
+    ' software's own account may use.
+    <Fact>
+    Public Sub Khoa_LocksThePeriodAndNotifiesTheLecturers()
+        Dim d = Make()
+        Dim seen As New List(Of String)
+        Dim sent = "(SELECT ID_thong_bao FROM Plan_ThongBao WHERE Noi_dung LIKE N'Thời khoá biểu học kỳ 01 năm học 2031-2032 %')"
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d, False)
+                frm.btnKhoa.PerformClick()
+                Assert.Equal("Mở khóa", frm.btnKhoa.Text)
+                frm.btnKhoa.PerformClick()
+            End Using
+            Assert.True(CBool(Connect.ExecuteScalar("SELECT lock_ds_lop FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & d(1)(0))))
+            Assert.Equal("Khóa thời khoá biểu:True:" & Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_GiaoVien"), String.Join(":", Connect.SelectTable("SELECT Tieu_de, Noi_dung LIKE N'% đã được quản trị khóa.', (SELECT COUNT(*) FROM Plan_ThongBao_NguoiNhan n WHERE n.ID_thong_bao = t.ID_thong_bao) FROM Plan_ThongBao t WHERE ID_thong_bao IN " & sent).Rows.Cast(Of DataRow)().Single().ItemArray))
+            Assert.Equal(2, seen.Count)
+            Assert.Contains("Vui lòng liên hệ với đơn vị phần mềm để mở khóa dữ liệu này", seen(1))
+        Finally
+            Connect.Execute("DELETE FROM Plan_ThongBao_NguoiNhan WHERE ID_thong_bao IN " & sent)
+            Connect.Execute("DELETE FROM Plan_ThongBao WHERE ID_thong_bao IN " & sent)
+            Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Noi_dung = N'admin khóa dữ liệu lớp tín chỉ.'")
+            Drop(d)
         End Try
     End Sub
 End Class
