@@ -97,7 +97,7 @@ Public Class lorlaVia_TaoLopTinChiMonCon
                     ' "X C2" regardless of classes already there.
                     _dudieutc.STT_lop = i + 1
                     _dudieutc.ID_lop_lt = 0
-                    _dudieutc.ID_lop_con = idLopTC
+                    _dudieutc.ID_lop_con = mID_lop_tc
                     _dudieutc.ID_mon_tc = idMonTC
                     _dudieutc.Tu_tuan = dtDanhSachLop.Rows(0).Item("Tu_tuan").ToString
                     _dudieutc.Den_tuan = dtDanhSachLop.Rows(0).Item("Den_tuan").ToString

@@ -504,4 +504,31 @@ Public Class ClassOpeningTests
             Drop(d)
         End Try
     End Sub
+    ' Tạo lớp môn con makes, for each ticked sub-subject of the focused class's subject, the classes still missing
+    ' (linked to the class, with copies of its sessions when asked): pressed twice, it makes them once.
+    <Fact>
+    Public Sub TaoLopTinChiMonCon_AddsTheMissingSubSubjectClassesOnce()
+        Dim d = Make()
+        Dim con = CInt(Connect.ExecuteScalar("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, Ly_thuyet, Thuc_hanh) VALUES (N'TKB-CON', N'Môn con', 15, 0) SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO MARK_MonChaCon (ID_mon_cha, ID_mon_con, So_tin_chi_mon_con) VALUES (" & d(1)(1) & ", " & con & ", 1)")
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET So_sv_min = 1, So_sv_max = 50, Tu_tuan = 1, Den_tuan = 2, Tu_ngay = '2031-09-03', Den_ngay = '2031-09-16', ID_phong = " & d(1)(4) & " WHERE ID_lop_tc = " & d(1)(3))
+        Connect.Execute("UPDATE PLAN_MonTinChi_TC SET ID_co_so_dao_tao = 0 WHERE ID_mon_tc = " & d(1)(2))
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Drive(Of lorlaVia_TaoLopTinChiMonCon)(seen, Sub(f)
+                                                                                                     f.grvDanhSach.SetRowCellValue(0, "Chon", True)
+                                                                                                     f.chkChoPhepSaoChepLich.Checked = True
+                                                                                                     f.btnGen.PerformClick()
+                                                                                                     f.btnGen.PerformClick()
+                                                                                                 End Sub)), frm = Open(d, False)
+                frm.btnTaoLopTinChiMonCon.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: Thành công  Ok", "Thông báo: Thành công  Ok"}, seen)
+            Assert.Equal({"TKB-CON:TKB-TC.1 C1:" & d(1)(3) & ":1:3"}, Connect.SelectTable("SELECT m.Ky_hieu_lop_tc, l.Ten_lop_hp, l.ID_lop_con, m.So_tin_chi, (SELECT MAX(So_tiet) FROM PLAN_SukiensTinChi_TC s WHERE s.ID_lop_tc = l.ID_lop_tc) FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.ID_mon = " & con).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)))
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM MARK_MonChaCon WHERE ID_mon_con = " & con)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & con)
+        End Try
+    End Sub
 End Class
