@@ -531,4 +531,23 @@ Public Class ClassOpeningTests
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & con)
         End Try
     End Sub
+    ' Phân phạm vi tự động gives each class of a subject, when the subject has as many classes as administrative classes
+    ' study it this term (by their programme), one of those classes and its programme.
+    <Fact>
+    Public Sub PhanPhamViTuDong_GivesEachClassAnAdministrativeClassStudyingTheSubject()
+        Dim d = Make()
+        Connect.Execute("UPDATE STU_Lop SET ID_dt = " & d(2)(0) & ", Nien_khoa = N'2031-2035' WHERE ID_lop = " & d(0)(4))
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_lops = N'' WHERE ID_lop_tc = " & d(1)(3))
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d, False)
+                frm.mnPhanPhamViTuDong.PerformClick()
+                Assert.Equal(CStr(d(0)(4)), CStr(frm.bgrvDanhSach.GetRowCellValue(0, "ID_lops")))
+            End Using
+            Assert.Single(seen)
+            Assert.Equal(d(2)(0) & ":" & d(0)(4), String.Join(":", Connect.SelectTable("SELECT ID_dts, ID_lops FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & d(1)(3)).Rows(0).ItemArray))
+        Finally
+            Drop(d)
+        End Try
+    End Sub
 End Class
