@@ -14,7 +14,7 @@ Public Class ClassOpeningTests
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
         Dim cn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành mở lớp') SELECT @@IDENTITY"))
         Dim dt = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh) VALUES (" & ids(3) & ", 0, 2091, " & cn & ") SELECT @@IDENTITY"))
-        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, So_hoc_trinh, Ly_thuyet, Thuc_hanh, Ky_thu) VALUES (" & dt & ", " & tc(1) & ", 2, 30, 0, 1)")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, So_hoc_trinh, Ly_thuyet, Thuc_hanh, Bai_tap, Bai_tap_lon, Thuc_tap, Tu_hoc, Thao_luan, Thi_nghiem, Tich_hop, Kiem_tra, Ky_thu) VALUES (" & dt & ", " & tc(1) & ", 2, 30, 0, 0, 0, 0, 0, 0, 0, 0, 0, 1)")
         Connect.Execute("UPDATE STU_Lop SET ID_khoa = 0, ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
         Return New Integer()() {ids, tc, New Integer() {dt, cn}}
     End Function
@@ -118,40 +118,55 @@ Public Class ClassOpeningTests
                End Function
     End Function
 
-    ' Tạo lớp tín chỉ (and the context menu's Thêm lớp, here with a name prefix): in its dialog the subject of the
-    ' programme is ticked and loaded, its session given a day and the period's weeks; saving adds the subject offer, its
-    ' class and the session, and the list shows the class.
+    ' In a class-making dialog (lorlaVia_ThemLopTinChi or its VALLALIN form): the fixture's subject ticked and loaded,
+    ' its session given day 2 period 0 and the period's two weeks, then saved.
+    Private Shared Sub Fill(f As Form, d As Integer()(), prefix As String)
+        Dim c = Function(name As String) f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f)
+        c("luID_he").EditValue = d(0)(3)
+        If TypeOf f Is lorlaVia_ThemLopTinChi Then c("txtTienToLopTc").Text = prefix
+        c("luMonHoc").ShowPopup()
+        Dim m As DevExpress.XtraGrid.Views.Grid.GridView = c("grvMonHoc")
+        m.SelectRow(Enumerable.Range(0, m.DataRowCount).Single(Function(i) CInt(m.GetRowCellValue(i, "ID_mon")) = d(1)(1)))
+        c("luMonHoc").ClosePopup()
+        c("btnTai").PerformClick()
+        Dim g As DevExpress.XtraGrid.Views.Grid.GridView = c("grvDanhSachLopSuKien"), w As DevExpress.XtraGrid.Views.Grid.GridView = c("grvKeHoachTuan")
+        For Each col In {"Tu_tuan", "Den_tuan"}
+            Dim wk = w.GetDataRow(If(col = "Tu_tuan", 0, 1))
+            g.SetRowCellValue(0, col, wk("Tuan_thu"))
+            g.SetRowCellValue(0, col.Replace("tuan", "ngay"), wk(col.Replace("tuan", "ngay")))
+        Next
+        g.SetRowCellValue(0, "Thu", 2)
+        g.SetRowCellValue(0, "Tiet", 0)
+        c("btnLuu").PerformClick()
+    End Sub
+
+    ' Tạo lớp tín chỉ (and the context menu's Thêm lớp, here with a name prefix, and Tạo lớp phi chính quy with its own
+    ' dialog): in the dialog the subject of the programme is ticked and loaded, its session given a day and the period's
+    ' weeks; saving adds the subject offer, its class and the session, and the list shows the class.
     <Fact>
     Public Sub TaoLopTinChi_AddsTheTickedSubjectsClassWithItsSession()
         Dim d = Make()
         Dim seen As New List(Of String), prefix = ""
         Try
-            Using answer As New TimetableGridTests.Modals(Drive(Of lorlaVia_ThemLopTinChi)(seen, Sub(t)
-                                                                                                  t.luID_he.EditValue = d(0)(3)
-                                                                                                  t.txtTienToLopTc.Text = prefix
-                                                                                                  t.luMonHoc.ShowPopup()
-                                                                                                  Dim m = t.grvMonHoc
-                                                                                                  m.SelectRow(Enumerable.Range(0, m.DataRowCount).Single(Function(i) CInt(m.GetRowCellValue(i, "ID_mon")) = d(1)(1)))
-                                                                                                  t.luMonHoc.ClosePopup()
-                                                                                                  t.btnTai.PerformClick()
-                                                                                                  Dim g = t.grvDanhSachLopSuKien, w = t.grvKeHoachTuan
-                                                                                                  For Each c In {"Tu_tuan", "Den_tuan"}
-                                                                                                      Dim wk = w.GetDataRow(If(c = "Tu_tuan", 0, 1))
-                                                                                                      g.SetRowCellValue(0, c, wk("Tuan_thu"))
-                                                                                                      g.SetRowCellValue(0, c.Replace("tuan", "ngay"), wk(c.Replace("tuan", "ngay")))
-                                                                                                  Next
-                                                                                                  g.SetRowCellValue(0, "Thu", 2)
-                                                                                                  g.SetRowCellValue(0, "Tiet", 0)
-                                                                                                  t.btnLuu.PerformClick()
-                                                                                              End Sub)), frm = Open(d, False)
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              If Not TypeOf f Is lorlaVia_ThemLopTinChi AndAlso Not TypeOf f Is lorlaVia_ThemLopTinChiVALLALIN Then Return Yes(seen, f)
+                                                              Shown.Add(f)
+                                                              Try
+                                                                  Fill(f, d, prefix)
+                                                              Catch ex As Exception
+                                                                  seen.Add("fault: " & ex.Message)
+                                                              End Try
+                                                              Return False
+                                                          End Function), frm = Open(d, False)
                 frm.btnTaoLopTinChi.PerformClick()
                 prefix = "B-"
                 frm.mnThemLop.PerformClick()
-                Assert.Equal({"B-TKB-TC 1", "TKB-TC 1", "TKB-TC.1"}, Enumerable.Range(0, frm.bgrvDanhSach.DataRowCount).Select(Function(i) CStr(frm.bgrvDanhSach.GetRowCellValue(i, "Ten_lop_tc"))).OrderBy(Function(x) x))
+                frm.btnTaoLopTinChiPhiChinhQuy.PerformClick()
+                Assert.Equal({"B-TKB-TC 1", "TKB-TC 01", "TKB-TC 1", "TKB-TC.1"}, Enumerable.Range(0, frm.bgrvDanhSach.DataRowCount).Select(Function(i) CStr(frm.bgrvDanhSach.GetRowCellValue(i, "Ten_lop_tc"))).OrderBy(Function(x) x))
             End Using
-            Assert.Equal({"Thông báo: OK Hoàn thành", "Thông báo: OK Hoàn thành"}, seen)
-            Dim r = Connect.SelectTable("SELECT l.Ten_lop_hp, m.So_tin_chi, m.Ly_thuyet, l.Tu_tuan, l.Den_tuan, s.Thu, s.Tiet, s.Tu_tuan, s.Den_tuan FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp LIKE N'%TKB-TC 1' ORDER BY 1")
-            Assert.Equal({"B-TKB-TC 1:2:30:1:2:2:0:1:2", "TKB-TC 1:2:30:1:2:2:0:1:2"}, r.Rows.Cast(Of DataRow)().Select(Function(x) String.Join(":", x.ItemArray)))
+            Assert.Equal({"Thông báo: OK Hoàn thành", "Thông báo: OK Hoàn thành", "Xác nhận: Yes No Lưu lại hoàn tất!"}, seen.Select(Function(x) x.Split("B"c)(0).Trim()))
+            Dim r = Connect.SelectTable("SELECT l.Ten_lop_hp, m.So_tin_chi, m.Ly_thuyet, l.Tu_tuan, l.Den_tuan, s.Thu, s.Tiet, s.Tu_tuan, s.Den_tuan FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp LIKE N'%TKB-TC %1' ORDER BY 1")
+            Assert.Equal({"B-TKB-TC 1:2:30:1:2:2:0:1:2", "TKB-TC 01:2:30:1:2:2:0:1:2", "TKB-TC 1:2:30:1:2:2:0:1:2"}, r.Rows.Cast(Of DataRow)().Select(Function(x) String.Join(":", x.ItemArray)))
         Finally
             Drop(d)
         End Try
