@@ -39,9 +39,10 @@ Public Class ClassOpeningTests
         Dim lops = "(SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & "))"
         Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Noi_dung LIKE N'%ID_mon_tc=" & d(1)(2) & " %' OR Noi_dung LIKE N'%ID_lop_tc: " & d(1)(3) & "' OR EXISTS (SELECT * FROM PLAN_LopTinChi_TC l WHERE l.ID_lop_tc IN " & lops & " AND (Noi_dung LIKE CONCAT(N'%ID_lop_tc: ', l.ID_lop_tc) OR Noi_dung LIKE CONCAT(N'%ID_lop_tc =', l.ID_lop_tc)))")
         Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc IN " & lops)
-        Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & d(0)(4))
+        Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & d(0)(4) & " OR ID_sv IN (N'" & Sv1 & "', N'" & Sv2 & "')")
         Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv IN (N'" & Sv1 & "', N'" & Sv2 & "')")
         Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN " & lops)
+        Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc IN " & lops & " OR ID_lop_tc = " & d(1)(3))
         Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc IN " & lops)
         Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & ")")
         Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky)
@@ -491,7 +492,6 @@ Public Class ClassOpeningTests
         Finally
             Drop(d)
             IO.File.Delete(file)
-            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & d(1)(3))
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
         End Try
     End Sub
@@ -563,6 +563,30 @@ Public Class ClassOpeningTests
             Assert.Equal(d(2)(0) & ":" & d(0)(4), String.Join(":", Connect.SelectTable("SELECT ID_dts, ID_lops FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & d(1)(3)).Rows(0).ItemArray))
         Finally
             Drop(d)
+        End Try
+    End Sub
+    ' Quét danh sách đăng ký ngoài phạm vi lists the registrations in the ticked classes of students whose administrative
+    ' class is outside the class's scope, with the scope's class names.
+    <Fact>
+    Public Sub DangKyNgoaiPhamVi_ListsTheStudentsRegisteredOutsideTheScope()
+        Dim d = Make()
+        Students(d)
+        Dim l2 = CInt(Connect.ExecuteScalar("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & d(0)(3) & ", 2091, 0) SELECT @@IDENTITY"))
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_lops = N'" & l2 & "' WHERE ID_lop_tc = " & d(1)(3))
+        Connect.Execute("UPDATE STU_DanhSach SET ID_lop = " & l2 & " WHERE ID_sv = N'" & Sv2 & "'")
+        Dim seen As New List(Of String), listed As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Drive(Of lorlaVia_DanhSachDangKyNgoaiPhamVi)(seen, Sub(f)
+                                                                                                             Dim v = f.grvDanhSach
+                                                                                                             listed.AddRange(Enumerable.Range(0, v.DataRowCount).Select(Function(i) String.Join(":", {"Ma_sv", "Ten_lop", "Pham_vi"}.Select(Function(c) Convert.ToString(v.GetRowCellValue(i, c))))))
+                                                                                                         End Sub)), frm = Open(d)
+                frm.btnQuetDanhSachDangKyNgoaiPhamVi.PerformClick()
+            End Using
+            Assert.Empty(seen)
+            Assert.Equal({"SV-G1:TKB-L1:TKB-L1, TKB-L2"}, listed)
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & l2)
         End Try
     End Sub
 End Class
