@@ -39,6 +39,7 @@ Public Class ClassOpeningTests
         Dim lops = "(SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & "))"
         Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Noi_dung LIKE N'%ID_mon_tc=" & d(1)(2) & " %' OR Noi_dung LIKE N'%ID_lop_tc: " & d(1)(3) & "' OR EXISTS (SELECT * FROM PLAN_LopTinChi_TC l WHERE l.ID_lop_tc IN " & lops & " AND (Noi_dung LIKE CONCAT(N'%ID_lop_tc: ', l.ID_lop_tc) OR Noi_dung LIKE CONCAT(N'%ID_lop_tc =', l.ID_lop_tc)))")
         Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc IN " & lops)
+        Connect.Execute("DELETE FROM Plan_QuetLichSinhVien WHERE ID_lop_tc IN " & lops)
         Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & d(0)(4) & " OR ID_sv IN (N'" & Sv1 & "', N'" & Sv2 & "')")
         Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv IN (N'" & Sv1 & "', N'" & Sv2 & "')")
         Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN " & lops)
@@ -587,6 +588,35 @@ Public Class ClassOpeningTests
         Finally
             Drop(d)
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & l2)
+        End Try
+    End Sub
+    ' Dự báo trùng lịch records, for each student of the ticked class, the periods of each of their classes clashing with
+    ' their other classes (weeks x periods, over the class's load); Xem danh sách dự báo trùng shows those records.
+    <Fact>
+    Public Sub DuBaoTrungLich_RecordsAndShowsTheStudentsClashes()
+        Dim d = Make()
+        Students(d)
+        Dim l2 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & d(1)(2) & ", N'TKB-TC.2', N'', 2, 0, 0, 0) SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & l2 & ", 1, 0, 3, 1, 2)")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky) VALUES (N'" & Sv1 & "', " & l2 & ", 1, 0)")
+        Dim seen As New List(Of String), shown = -1
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d)
+                frm.btnDuBaoTrungLichChoSinhVien.PerformClick()
+                frm.btnXemDanhSachSinhVienDuBaoTrung.PerformClick()
+                Using w = Application.OpenForms.OfType(Of lorlaVia_DanhSachSinhVienDuBaoTrung)().Single()
+                    shown = w.grvDanhSach.DataRowCount
+                End Using
+            End Using
+            Assert.Equal({"Xác nhận", "Thông báo"}, seen.Select(Function(x) x.Split(":"c)(0)))
+            Assert.Equal({"TKB-TC.1 trùng TKB-TC.2", "TKB-TC.2 trùng TKB-TC.1"}, Connect.SelectTable("SELECT Ket_qua FROM Plan_QuetLichSinhVien WHERE ID_sv = N'" & Sv1 & "' ORDER BY ID_lop_tc").Rows.Cast(Of DataRow)().Select(Function(r)
+                                                                                                                                                                                                   Dim k = CStr(r(0))
+                                                                                                                                                                                                   Assert.StartsWith("T.gian: " & Now.ToString("dd/MM/yyyy") & " - Kq: 6/6 (100%)", k)
+                                                                                                                                                                                                   Return k.Split(ChrW(10))(1).Split(":"c)(0).Trim()
+                                                                                                                                                                                               End Function))
+            Assert.Equal(1, shown)
+        Finally
+            Drop(d)
         End Try
     End Sub
 End Class
