@@ -9,12 +9,23 @@ runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tool
 out=$(mktemp)
 set +e
 # Mono's libgdiplus now and then aborts in native code (a runtime fault, not a test's): such a run is made again,
-# on a freshly loaded database (the aborted run leaves its rows behind).
+# on a freshly loaded database (the aborted run leaves its rows behind). Mono's crash report can hang on the broken
+# heap, so a run that has reported a crash is ended after 20 seconds.
 export MONO_DEBUG=no-gdb-backtrace
+kill_tree() { local c; for c in $(pgrep -P "$1"); do kill_tree "$c"; done; kill -9 "$1" 2>/dev/null; }
 for attempt in 1 2 3; do
   if [ "$attempt" -gt 1 ] && [ -f scripts/db.sh ]; then bash scripts/db.sh --reset; fi
-  timeout 1800 xvfb-run -a mono "$runner" tests/PLANMAN.Tests/bin/Debug/PLANMAN.Tests.dll -parallel none 2>&1 | tee "$out"
-  rc=${PIPESTATUS[0]}
+  : > "$out"
+  timeout 1800 xvfb-run -a mono "$runner" tests/PLANMAN.Tests/bin/Debug/PLANMAN.Tests.dll -parallel none > "$out" 2>&1 &
+  pid=$!
+  tail -f --pid=$pid "$out" &
+  while kill -0 $pid 2>/dev/null; do
+    if grep -q "Native Crash Reporting" "$out"; then sleep 20; kill_tree $pid; break; fi
+    sleep 2
+  done
+  wait $pid
+  rc=$?
+  sleep 1
   grep -q "Native Crash Reporting" "$out" || break
 done
 set -e
