@@ -3,18 +3,17 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build PLANMAN.sln -nologo -v q
-if [ -f scripts/db.sh ]; then bash scripts/db.sh; fi
 export MONO_IOMAP=all
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 out=$(mktemp)
 set +e
-# Mono's libgdiplus now and then aborts in native code (a runtime fault, not a test's): such a run is made again,
-# on a freshly loaded database (the aborted run leaves its rows behind). Mono's crash report can hang on the broken
+# Each run starts on a freshly loaded database (a killed run leaves its rows behind). Mono's libgdiplus now and then
+# aborts in native code (a runtime fault, not a test's): such a run is made again. Mono's crash report can hang on the broken
 # heap, so a run that has reported a crash is ended after 20 seconds.
 export MONO_DEBUG=no-gdb-backtrace
 kill_tree() { local c; for c in $(pgrep -P "$1"); do kill_tree "$c"; done; kill -9 "$1" 2>/dev/null; }
 for attempt in 1 2 3; do
-  if [ "$attempt" -gt 1 ] && [ -f scripts/db.sh ]; then bash scripts/db.sh --reset; fi
+  if [ -f scripts/db.sh ]; then bash scripts/db.sh --reset; fi
   : > "$out"
   timeout 1800 xvfb-run -a mono "$runner" tests/PLANMAN.Tests/bin/Debug/PLANMAN.Tests.dll -parallel none > "$out" 2>&1 &
   pid=$!
