@@ -155,7 +155,8 @@ Namespace DevExpress.XtraBars
             Dim dock = Manager.DockControlFor(DockStyle)
             If dock Is Nothing Then Return
             If _strip Is Nothing Then
-                _strip = If(Manager.StatusBar Is Me, New StatusStrip(), New ToolStrip())
+                ' the status bar too: its items that don't fit stay in reach behind the overflow button (a StatusStrip has none)
+                _strip = New ToolStrip()
                 _strip.GripStyle = If(OptionsBar.DrawDragBorder, ToolStripGripStyle.Visible, ToolStripGripStyle.Hidden)
                 _strip.Dock = If(dock.Dock = Windows.Forms.DockStyle.Left OrElse dock.Dock = Windows.Forms.DockStyle.Right,
                                  Windows.Forms.DockStyle.Left, Windows.Forms.DockStyle.Top)

@@ -86,7 +86,8 @@ Namespace DevExpress.XtraBars.Navigation
             Next
         End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As NavigationPageBase)
-            If Contains(item) Then Return
+            ' a page added to the pane's Controls first takes its place in the order that Pages.AddRange gives
+            If Contains(item) Then MyBase.RemoveItem(IndexOf(item)) : index = Math.Min(index, Count)
             MyBase.InsertItem(index, item)
             If item.Parent IsNot _owner Then _owner.Controls.Add(item)
             _owner.PagesChanged()
@@ -114,6 +115,14 @@ Namespace DevExpress.XtraBars.Navigation
         End Sub
 
         Public ReadOnly Property Pages As NavigationPageCollection
+
+        ''' <summary>The headers keep their strip at the top: the selected page fills the pane below it.</summary>
+        Public Overrides ReadOnly Property DisplayRectangle As Rectangle
+            Get
+                Return New Rectangle(Padding.Left, Padding.Top, Math.Max(0, Width - Padding.Horizontal), Math.Max(0, Height - Padding.Vertical))
+            End Get
+        End Property
+
         Public Property RegularSize As Size
         Public ReadOnly Property PageProperties As New NavigationPageProperties()
 

@@ -249,7 +249,11 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
             MyBase.OnLayout(e)
-            If Panel1 Is Nothing OrElse mInit > 0 Then Return
+            If mInit = 0 Then LayoutPanels()
+        End Sub
+
+        Private Sub LayoutPanels()
+            If Panel1 Is Nothing Then Return
             Dim w = ClientSize.Width, h = ClientSize.Height
             Panel1.Visible = mVisibility <> SplitPanelVisibility.Panel2
             Panel2.Visible = mVisibility <> SplitPanelVisibility.Panel1
@@ -291,12 +295,16 @@ Namespace DevExpress.XtraEditors
             Panel1.Cursor = Cursors.Default : Panel2.Cursor = Cursors.Default
         End Sub
 
+        ''' <summary>The panels hold their children's layout until the designer has set the size and splitter; then they
+        ''' take their size and, as ResumeLayout(False) does, their anchored children keep their distances to its edges.</summary>
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             mInit += 1
+            Panel1.SuspendLayout() : Panel2.SuspendLayout()
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             If mInit > 0 Then mInit -= 1
-            If mInit = 0 Then PerformLayout()
+            If mInit = 0 Then LayoutPanels()
+            Panel1.ResumeLayout(False) : Panel2.ResumeLayout(False)
         End Sub
 
         Protected Overrides ReadOnly Property DefaultSize As Size
