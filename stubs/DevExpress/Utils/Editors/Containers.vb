@@ -296,7 +296,8 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         ''' <summary>The panels hold their children's layout until the designer has set the size and splitter; then they
-        ''' take their size and, as ResumeLayout(False) does, their anchored children keep their distances to its edges.</summary>
+        ''' take their size and, as ResumeLayout(False) does, their anchored children keep their distances to its edges;
+        ''' then their docked children fill them.</summary>
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             mInit += 1
             Panel1.SuspendLayout() : Panel2.SuspendLayout()
@@ -305,6 +306,7 @@ Namespace DevExpress.XtraEditors
             If mInit > 0 Then mInit -= 1
             If mInit = 0 Then LayoutPanels()
             Panel1.ResumeLayout(False) : Panel2.ResumeLayout(False)
+            Panel1.PerformLayout() : Panel2.PerformLayout()
         End Sub
 
         Protected Overrides ReadOnly Property DefaultSize As Size
