@@ -405,6 +405,7 @@ Namespace DevExpress.XtraGrid.Columns
         End Sub
 
         Public Sub Clear()
+            View.SortInfo.RemoveColumns(List)
             For Each c In List
                 c.View = Nothing
             Next
@@ -601,6 +602,18 @@ Namespace DevExpress.XtraGrid.Columns
         Public Sub Remove(info As GridColumnSortInfo)
             _l.Remove(info)
             _view.SortChanged()
+        End Sub
+
+        ''' Drops the sort and group entries of columns that leave the view.
+        Friend Sub RemoveColumns(columns As List(Of GridColumn))
+            If Not _l.Any(Function(s) columns.Contains(s.Column)) Then Return
+            Dim gc = _view.GroupCount
+            For i = _l.Count - 1 To 0 Step -1
+                If Not columns.Contains(_l(i).Column) Then Continue For
+                _l.RemoveAt(i)
+                If i < gc Then gc -= 1
+            Next
+            _view.GroupCount = gc
         End Sub
 
         Friend Sub SetOrder(c As GridColumn, order As DevExpress.Data.ColumnSortOrder)

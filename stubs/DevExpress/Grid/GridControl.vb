@@ -81,6 +81,11 @@ Namespace DevExpress.XtraGrid
                 Return _dataSource
             End Get
             Set(value As Object)
+                ' A list loaded off the UI thread is bound on the grid's own thread: the grid's window shows it.
+                If IsHandleCreated AndAlso InvokeRequired Then
+                    Invoke(New MethodInvoker(Sub() DataSource = value))
+                    Return
+                End If
                 _dataSource = value
                 BindViews()
             End Set

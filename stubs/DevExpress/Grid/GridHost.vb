@@ -691,16 +691,25 @@ Namespace DevExpress.XtraGrid
             Dim r = GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
             Dim gp = _grid.PointToClient(PointToScreen(New Point(r.X + e.X, r.Y + e.Y)))
             Dim ga As New MouseEventArgs(e.Button, e.Clicks, gp.X, gp.Y, e.Delta)
+            Dim plain = Not _mouseHandled AndAlso e.Button = MouseButtons.Left AndAlso (ModifierKeys And (Keys.Control Or Keys.Shift)) = Keys.None
+            ' The view acts on the click once the grid's own mouse handling is done: a handler that deletes or reloads
+            ' rows (or picks a look-up's row and closes its drop-down) would otherwise take the clicked cell from under it.
+            BeginInvoke(New MethodInvoker(Sub() CellClicked(h, gc, ga, plain, New Point(e.X, e.Y))))
+        End Sub
+
+        Private Sub CellClicked(h As Integer, gc As GridColumn, ga As MouseEventArgs, plain As Boolean, p As Point)
+            If IsDisposed OrElse _view Is Nothing Then Return
             _view.OnRowClick(New RowClickEventArgs(ga, h))
+            If _view Is Nothing Then Return
             _view.OnRowCellClick(New RowCellClickEventArgs(ga, h, gc, _view.GetRowCellValue(h, gc)))
-            If _mouseHandled OrElse e.Button <> MouseButtons.Left OrElse (ModifierKeys And (Keys.Control Or Keys.Shift)) <> Keys.None Then Return
+            If _view Is Nothing OrElse Not plain Then Return
             If CheckItem(gc) IsNot Nothing Then
                 ToggleCheck(h, gc)
             ElseIf Not _view.OptionsSelection.MultiSelect OrElse (_downHandle = h AndAlso _downColumn Is gc) Then
-                If ShowEditorAt(e.RowIndex, e.ColumnIndex, Nothing) Then
+                If ShowEditorAt(RowOf(h), _cols.IndexOf(gc), Nothing) Then
                     ' a click on an editor button (shown in the cell) presses it at once
                     _editor.PerformLayout()
-                    Dim btn = TryCast(_editor.GetChildAtPoint(New Point(e.X, e.Y)), Button)
+                    Dim btn = TryCast(_editor.GetChildAtPoint(p), Button)
                     If btn IsNot Nothing Then btn.PerformClick()
                 End If
             End If

@@ -136,8 +136,14 @@ Namespace DevExpress.XtraEditors
             If rh <> GridControl.InvalidRowHandle Then v.FocusedRowHandle = rh Else If v.RowCount > 0 Then v.FocusedRowHandle = v.GetVisibleRowHandle(0)
             v.MakeRowVisible(v.FocusedRowHandle)
             AddHandler v.RowClick, AddressOf PopupRowClick
+            AddHandler v.SelectionChanged, AddressOf PopupSelectionChanged
             Return panel
         End Function
+
+        ' Rows ticked in a check-box column make the text (the caller's CustomDisplayText reads the ticks): shown at each tick.
+        Private Sub PopupSelectionChanged(sender As Object, e As DevExpress.Data.SelectionChangedEventArgs)
+            UpdateDisplay()
+        End Sub
 
         Private Sub PopupRowClick(sender As Object, e As RowClickEventArgs)
             Dim v = Properties.PopupView
@@ -177,6 +183,7 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnPopupClosing(content As Control)
             Dim v = Properties.PopupView
             RemoveHandler v.RowClick, AddressOf PopupRowClick
+            RemoveHandler v.SelectionChanged, AddressOf PopupSelectionChanged
             If _grid IsNot Nothing Then
                 _grid.MainView = Nothing
                 _grid.ViewCollection.Remove(v)

@@ -1034,7 +1034,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
             CommitNewRow()
             _focused = value
-            If Not OptionsSelection.MultiSelect OrElse moveHost Then
+            ' (rows ticked in a check-box column stay ticked as the focus moves)
+            If Not OptionsSelection.MultiSelect OrElse (moveHost AndAlso OptionsSelection.MultiSelectMode <> GridMultiSelectMode.CheckBoxRowSelect) Then
                 _selRows.Clear()
                 _selCells.Clear()
                 If OptionsSelection.MultiSelect AndAlso IsValidRowHandle(value) Then
