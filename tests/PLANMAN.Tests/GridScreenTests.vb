@@ -123,4 +123,42 @@ Public Class GridScreenTests
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & he)
         End Try
     End Sub
+    ' (Menus 102 and 103) A term's plan loaded again is grouped as the first time: one group level per grouped column.
+    <Fact>
+    Public Sub KeHoachPlans_LoadedAgain_KeepOneGroupLevelPerColumn()
+        Dim nam = Date.Today.Year + 6
+        Dim namHoc = nam & "-" & (nam + 1)
+        PlanTests.NewTermPlan(namHoc)
+        Dim idMon = CInt(Connect.ExecuteScalar("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GS-KH', N'Môn nạp lại') SELECT @@IDENTITY"))
+        Dim idLop = CInt(Connect.ExecuteScalar("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'GS-KHLOP', 29, 0) SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 4, 0)")
+        Dim grouped = Function(v As DevExpress.XtraGrid.Views.Grid.GridView) String.Join(",", v.GroupedColumns.Select(Function(c) c.FieldName))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmKeHoachMonChuyenNganh(), answer As New Dialogs("OK")
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = nam
+                frm.cmbHocKy.SelectedValue = 1
+                frm.btnLoad.PerformClick()
+                frm.btnLoad.PerformClick()
+                Assert.Equal("Chuyen_nganh,Khoa_hoc", grouped(frm.grvDanhSach))
+            End Using
+            Dim seen As New List(Of String)
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen), answer As New Dialogs("Yes")
+                Using open = PlanTests.OnModal(seen, Sub(d)
+                                                         Dim o = CType(d, frmKeHoachMonChiTietOpen)
+                                                         o.luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                         o.cmdOpen.PerformClick()
+                                                     End Sub)
+                    frm.barMo.PerformClick()
+                End Using
+                Assert.Equal("Ten_lop", grouped(frm.grvDanhSach))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
 End Class
