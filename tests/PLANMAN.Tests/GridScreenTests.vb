@@ -113,6 +113,11 @@ Public Class GridScreenTests
                 Assert.Empty(answer.Seen)
                 Assert.Equal("GS-L2", lu.Text)
                 Assert.Equal(CStr(v.GetRowCellValue(RowOf(v, "Ten_lop", "GS-L2"), "ID_lop")), GetType(lorlaVia_ThongKeDuBaoDangKy).GetField("mID_lops", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
+                ' the drop-down closed and opened again keeps the tick
+                Click(drop, New Point(drop.Width \ 2, drop.Height \ 2))
+                Click(drop, New Point(drop.Width \ 2, drop.Height \ 2))
+                Assert.True(lu.IsPopupOpen)
+                Assert.Equal({RowOf(v, "Ten_lop", "GS-L2")}, v.GetSelectedRows())
             End Using
         Finally
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)

@@ -126,8 +126,8 @@ Namespace DevExpress.XtraEditors
                 AddHandler _find.KeyDown, Sub(s, e) OnPopupKey(e)
             End If
             v.ApplyFindFilter(If(SearchText, ""))
-            _grid.MainView = v
             _grid.DataSource = Properties.DataSource
+            _grid.MainView = v
             Dim w = Math.Max(Width, If(Properties.PopupFormSize.Width > 0, Properties.PopupFormSize.Width, Math.Min(700, v.GetVisibleColumns().Sum(Function(c) c.Width) + 50)))
             Dim h = If(Properties.PopupFormSize.Height > 0, Properties.PopupFormSize.Height, 260)
             panel.Size = New Size(w, h)

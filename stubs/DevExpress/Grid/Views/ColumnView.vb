@@ -283,6 +283,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
 
         Friend Sub SetDataSource(src As Object, member As String)
+            Dim oldList = _list
             Dim bl = TryCast(_list, IBindingList)
             If bl IsNot Nothing Then RemoveHandler bl.ListChanged, AddressOf OnListChanged
             If _table IsNot Nothing Then RemoveHandler _table.ColumnChanged, AddressOf OnColumnChanged
@@ -314,8 +315,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
             _unbound.Clear()
             _newRow = Nothing
-            _selRows.Clear()
-            _selCells.Clear()
+            ' (the list the view already shows, bound again, keeps its selected rows: a look-up's ticks as its drop-down opens again)
+            If _list IsNot oldList Then
+                _selRows.Clear()
+                _selCells.Clear()
+            End If
             _dirty = True
             Dim old = _focused
             _focused = GridControl.InvalidRowHandle
