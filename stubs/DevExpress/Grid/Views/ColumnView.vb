@@ -693,6 +693,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim txt = g.Column.GetCaption() & ": " & DisplayTextOf(g.Column, g.Value, rowHandle)
             Dim parts As New List(Of String)
             For Each s As GridGroupSummaryItem In GroupSummary
+                ' (an item shown under a column that has left the view, e.g. by Columns.Clear, is not shown)
+                If s.ShowInGroupColumnFooter IsNot Nothing AndAlso Not _columns.Contains(s.ShowInGroupColumnFooter) Then Continue For
                 Dim v = GroupSummaryValue(g, s)
                 If v Is Nothing Then Continue For
                 parts.Add(If(String.IsNullOrEmpty(s.DisplayFormat), Convert.ToString(v), String.Format(s.DisplayFormat, v)))
