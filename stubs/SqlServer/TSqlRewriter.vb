@@ -516,6 +516,7 @@ Namespace SqlServerStandIn
             If pendingOnTrue Then o.Add(W("ON")) : o.Add(W("TRUE"))
             FixCaseTypes(o)
             FixUnionTypes(o)
+            FixEmptyIntegers(o)
             If limit IsNot Nothing Then
                 o.Add(R("LIMIT")) : o.AddRange(limit)
             End If
@@ -551,6 +552,18 @@ Namespace SqlServerStandIn
                     If isStr(b) OrElse isNull(b) Then Continue For
                     o.Insert(b.Item2, R(")")) : o.Insert(b.Item2 + 1, R("::")) : o.Insert(b.Item2 + 2, W("text"))
                     o.Insert(b.Item1, R("("))
+                Next
+            Next
+        End Sub
+
+        ''' <summary>An integer column compared with '' (or blanks): T-SQL converts the text to the column's type, '' to 0;
+        ''' PostgreSQL fails on the literal, so it is written 0.</summary>
+        Private Shared Sub FixEmptyIntegers(o As List(Of Tok))
+            For j = 1 To o.Count - 2
+                If o(j).Kind <> TokKind.Op OrElse Not {"=", "<>", "!=", "<", ">", "<=", ">="}.Contains(o(j).Text) Then Continue For
+                Dim right = If(j + 3 < o.Count AndAlso o(j + 2).Text = ".", j + 3, j + 1)
+                For Each p In {Tuple.Create(j + 1, j - 1), Tuple.Create(j - 1, right)}
+                    If o(p.Item1).Kind = TokKind.Str AndAlso o(p.Item1).Text.Trim() = "" AndAlso {"int2", "int4", "int8"}.Contains(SchemaType(o(p.Item2))) Then o(p.Item1) = New Tok(TokKind.Num, "0")
                 Next
             Next
         End Sub

@@ -152,7 +152,7 @@ Public Class BusyTimeTests
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Try
             ' The school's computers write dates day first (the plan's SQL reads them with style 103).
-            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Threading.Thread.CurrentThread.CurrentCulture = Program.SchoolCulture
             Assert.True(Program.SignIn("admin"))
             Dim tieuDe = NewId("INSERT INTO SYS_BaoCaoTieuDe (UserID, Tieu_de_Ten_truong) VALUES (N'" & gobjUser.UserID & "', N'TRƯỜNG THỬ KG')")
             Using frm As New lorlaVia_KeHoachGiangDay_LopTinCHi(), answer As New ModalForms(

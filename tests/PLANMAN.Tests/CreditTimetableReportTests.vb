@@ -67,7 +67,7 @@ Public Class CreditTimetableReportTests
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Dim files = Enumerable.Range(0, 21).Select(Function(i) IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls")).Concat({IO.Path.Combine(IO.Path.GetTempPath(), "tkb-g-" & Guid.NewGuid().ToString("N") & ".xlsx")}).ToList()
         Try
-            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Threading.Thread.CurrentThread.CurrentCulture = Program.SchoolCulture
             Assert.True(Program.SignIn("admin"))
             Dim typed As New Queue(Of String)(inputs.Split(";"c))
             Using frm = Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f) Respond(f, typed, files.Last()))
@@ -239,7 +239,7 @@ Public Class CreditTimetableReportTests
         Dim d = MakeData(ids, tc, gv)
         Dim days As String() = Nothing, culture = Threading.Thread.CurrentThread.CurrentCulture
         Try
-            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Threading.Thread.CurrentThread.CurrentCulture = Program.SchoolCulture
             Assert.True(Program.SignIn("admin"))
             Using frm = Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f)
                                                                                   Dim l = TryCast(f, lorlaVia_LichLopHanhChinhTheoTuanThu)

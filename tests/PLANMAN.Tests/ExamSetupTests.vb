@@ -460,7 +460,7 @@ Public Class ExamSetupTests
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Try
             ' the template writes its dates day first, as the school's computers read them back
-            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Threading.Thread.CurrentThread.CurrentCulture = Program.SchoolCulture
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_GanCanBoCoiThiDuKien()
                 frm.Show()

@@ -12,7 +12,7 @@ Public Class RegistrationTests
 
     ' An administrative class with two students, and a period (2099-2100, the newest) with one subject open to all
     ' and its credit class (40 places) meeting Thứ 2 periods 1-3.
-    Private Shared Function MakeData() As Dictionary(Of String, Integer)
+    Friend Shared Function MakeData() As Dictionary(Of String, Integer)
         Dim k As New Dictionary(Of String, Integer)
         k("he") = Id("INSERT INTO dmHe (Ten_he) VALUES (N'DK-Hệ')")
         k("khoa") = Id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'DK-Khoa')")
@@ -32,7 +32,7 @@ Public Class RegistrationTests
         Return k
     End Function
 
-    Private Shared Sub Remove(k As Dictionary(Of String, Integer))
+    Friend Shared Sub Remove(k As Dictionary(Of String, Integer))
         If k.ContainsKey("kh") Then Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & k("kh"))
         Connect.Execute("DELETE FROM Log_DangKy_TC WHERE ID_sv LIKE N'DK-SV%'")
         Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv LIKE N'DK-SV%'")
@@ -230,13 +230,13 @@ Public Class RegistrationTests
         End Try
     End Sub
 
-    ' The plan screen on the period (moved to a school year the screen offers) with student DK1 entered by code.
-    Private Shared Function OpenTheoKeHoach(k As Dictionary(Of String, Integer)) As lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
+    ' The plan screen (the one given, else a new one) on the period (moved to a school year the screen offers) with student DK1 entered by code.
+    Friend Shared Function OpenTheoKeHoach(k As Dictionary(Of String, Integer), Optional frm As lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach = Nothing) As lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
         Dim year As Integer = Date.Now.Year + 5
         Connect.Execute("UPDATE PLAN_HocKyDangKy_TC SET Nam_hoc = N'" & year & "-" & (year + 1) & "' WHERE Ky_dang_ky = " & k("ky"))
         k("kh") = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
         Assert.True(Program.SignIn("admin"))
-        Dim frm As New lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach()
+        If frm Is Nothing Then frm = New lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach()
         frm.Show()
         frm.cmbNamHoc.SelectedValue = year
         frm.cmbHocKy.SelectedValue = 1
@@ -249,7 +249,7 @@ Public Class RegistrationTests
     End Function
 
     ' Presses the button the class grid shows in the column for the first class.
-    Private Shared Sub PressInRow(v As DevExpress.XtraGrid.Views.BandedGrid.BandedGridView, column As DevExpress.XtraGrid.Columns.GridColumn)
+    Friend Shared Sub PressInRow(v As DevExpress.XtraGrid.Views.BandedGrid.BandedGridView, column As DevExpress.XtraGrid.Columns.GridColumn)
         v.FocusedRowHandle = 0
         v.FocusedColumn = column
         v.ShowEditor()
@@ -262,7 +262,7 @@ Public Class RegistrationTests
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Try
             ' The school's computers write dates day first (the screen's SQL reads them with style 103).
-            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("vi-VN")
+            Threading.Thread.CurrentThread.CurrentCulture = Program.SchoolCulture
             Using answer As New Dialogs("Yes"), frm = OpenTheoKeHoach(k)
                 PressInRow(frm.bgrvDanhSach, frm.colDang_ky)
                 Assert.Contains(answer.Seen, Function(s) s.Contains("thành công"))

@@ -185,9 +185,9 @@ Namespace DevExpress.XtraReports.UI
 
         ''' <summary>Sets bound properties and expression results of a control for the current row.</summary>
         Private Sub ApplyBindings(c As XRControl, run As ReportRun)
-            ' A record-number summary counts rows, so it needs no bound field.
-            If c.DataBindings.Count = 0 AndAlso c.Summary IsNot Nothing AndAlso c.Summary.Func = SummaryFunc.RecordNumber AndAlso c.Summary.Running <> SummaryRunning.None Then
-                SetProp(c, "Text", New RunContext(run, run.CurrentRow, c.Summary.Running).Aggregate("recordnumber", Nothing), c.Summary.FormatString)
+            ' A summary with no bound field takes each row as one: a record number or a running sum numbers the rows.
+            If c.DataBindings.Count = 0 AndAlso c.Summary IsNot Nothing AndAlso c.Summary.Running <> SummaryRunning.None Then
+                SetProp(c, "Text", New RunContext(run, run.CurrentRow, c.Summary.Running).Aggregate(c.Summary.Func.ToString().ToLowerInvariant(), Function(x) 1), c.Summary.FormatString)
             End If
             For Each b In c.DataBindings
                 Dim v As Object
