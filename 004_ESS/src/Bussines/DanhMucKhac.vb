@@ -117,15 +117,18 @@ Namespace ESS.Bussines
         Public Function ThemMoi_ESSMonHoc_TinhChatMon(o As ESSMonHoc) As Integer
             Dim ps = Function() New SqlParameter() {P("@Ky_hieu", o.Ky_hieu), P("@Ten_mon", o.Ten_mon), P("@ID_bm", o.ID_bm), P("@Ly_thuyet", o.Ly_thuyet), P("@Thuc_hanh", o.Thuc_hanh),
                 P("@So_hoc_trinh", o.So_tin_chi), P("@Tinh_chat_mon", o.Tinh_chat_mon), P("@Ten_viet_tat", o.Ten_viet_tat), P("@Bai_tap", o.Bai_tap), P("@Thuc_tap", o.Thuc_tap),
-                P("@Tu_hoc", o.Tu_hoc), P("@Thao_luan", o.Thao_luan), P("@So_phut_thi", o.So_phut_thi), P("@ID_hinh_thuc_thi", o.ID_hinh_thuc_thi)}
+                P("@Tu_hoc", o.Tu_hoc), P("@Thao_luan", o.Thao_luan), P("@So_phut_thi", o.So_phut_thi), P("@ID_hinh_thuc_thi", o.ID_hinh_thuc_thi),
+                P("@ID_hinh_thuc_thi_khac", o.ID_hinh_thuc_thi_khac), P("@Huong_dan_hoc_tap", o.Huong_dan_hoc_tap)}
             Dim id As Integer = N(S("SELECT ID_mon FROM dmMonHoc WHERE Ky_hieu = @k", P("@k", o.Ky_hieu)))
             If id > 0 Then
                 X("UPDATE dmMonHoc SET Ten_mon = @Ten_mon, ID_bm = @ID_bm, Ly_thuyet = @Ly_thuyet, Thuc_hanh = @Thuc_hanh, So_hoc_trinh = @So_hoc_trinh, Tinh_chat_mon = @Tinh_chat_mon, " &
-                  "Ten_viet_tat = @Ten_viet_tat, Bai_tap = @Bai_tap, Thuc_tap = @Thuc_tap, Tu_hoc = @Tu_hoc, Thao_luan = @Thao_luan, So_phut_thi = @So_phut_thi, ID_hinh_thuc_thi = @ID_hinh_thuc_thi WHERE Ky_hieu = @Ky_hieu", ps())
+                  "Ten_viet_tat = @Ten_viet_tat, Bai_tap = @Bai_tap, Thuc_tap = @Thuc_tap, Tu_hoc = @Tu_hoc, Thao_luan = @Thao_luan, So_phut_thi = @So_phut_thi, ID_hinh_thuc_thi = @ID_hinh_thuc_thi, " &
+                  "ID_hinh_thuc_thi_khac = @ID_hinh_thuc_thi_khac, Huong_dan_hoc_tap = @Huong_dan_hoc_tap WHERE Ky_hieu = @Ky_hieu", ps())
                 Return id
             End If
-            Return N(S("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm, Ly_thuyet, Thuc_hanh, So_hoc_trinh, Tinh_chat_mon, Ten_viet_tat, Bai_tap, Thuc_tap, Tu_hoc, Thao_luan, So_phut_thi, ID_hinh_thuc_thi) " &
-                       "VALUES (@Ky_hieu, @Ten_mon, @ID_bm, @Ly_thuyet, @Thuc_hanh, @So_hoc_trinh, @Tinh_chat_mon, @Ten_viet_tat, @Bai_tap, @Thuc_tap, @Tu_hoc, @Thao_luan, @So_phut_thi, @ID_hinh_thuc_thi); SELECT SCOPE_IDENTITY()", ps()))
+            Return N(S("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm, Ly_thuyet, Thuc_hanh, So_hoc_trinh, Tinh_chat_mon, Ten_viet_tat, Bai_tap, Thuc_tap, Tu_hoc, Thao_luan, So_phut_thi, ID_hinh_thuc_thi, ID_hinh_thuc_thi_khac, Huong_dan_hoc_tap) " &
+                       "VALUES (@Ky_hieu, @Ten_mon, @ID_bm, @Ly_thuyet, @Thuc_hanh, @So_hoc_trinh, @Tinh_chat_mon, @Ten_viet_tat, @Bai_tap, @Thuc_tap, @Tu_hoc, @Thao_luan, @So_phut_thi, @ID_hinh_thuc_thi, " &
+                       "@ID_hinh_thuc_thi_khac, @Huong_dan_hoc_tap); SELECT SCOPE_IDENTITY()", ps()))
         End Function
     End Class
 End Namespace
