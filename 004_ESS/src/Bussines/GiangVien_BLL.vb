@@ -42,14 +42,14 @@ Namespace ESS.Bussines
         Private Shared Function Params(o As GiangVien) As SqlParameter()
             Return {P("@ID_cb", o.ID_cb), P("@Ma_cb", o.Ma_cb), P("@Ho_ten", o.Ho_ten), P("@Dien_thoai", o.Dien_thoai), P("@Ngay_sinh", If(o.Ngay_sinh = Date.MinValue, DBNull.Value, CType(o.Ngay_sinh, Object))),
                     P("@Active", o.Active), P("@ID_bm", o.ID_bo_mon), P("@ID_chuc_vu", o.ID_chuc_vu), P("@ID_chuc_danh", o.ID_chuc_danh), P("@ID_hoc_vi", o.ID_hoc_vi),
-                    P("@ID_hoc_ham", o.ID_hoc_ham), P("@ID_khoa", o.ID_khoa), P("@id_gioi_tinh", o.ID_gioi_tinh)}
+                    P("@ID_hoc_ham", o.ID_hoc_ham), P("@ID_khoa", o.ID_khoa), P("@id_gioi_tinh", o.ID_gioi_tinh), P("@Email", o.Email), P("@Thinh_giang", o.Thinh_giang)}
         End Function
 
         ' Adds a lecturer; a new ID_cb (GUID text) is made when none is given.
         Public Sub Insert_GiangVien(o As GiangVien)
             If String.IsNullOrEmpty(o.ID_cb) Then o.ID_cb = Guid.NewGuid.ToString.ToUpper
-            X("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Dien_thoai, Ngay_sinh, Active, ID_bm, ID_chuc_vu, ID_chuc_danh, ID_hoc_vi, ID_hoc_ham, id_khoa, id_gioi_tinh) " &
-              "VALUES (@ID_cb, @Ma_cb, @Ho_ten, @Dien_thoai, @Ngay_sinh, @Active, @ID_bm, @ID_chuc_vu, @ID_chuc_danh, @ID_hoc_vi, @ID_hoc_ham, @ID_khoa, @id_gioi_tinh)", Params(o))
+            X("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Dien_thoai, Ngay_sinh, Active, ID_bm, ID_chuc_vu, ID_chuc_danh, ID_hoc_vi, ID_hoc_ham, id_khoa, id_gioi_tinh, Email, Thinh_giang) " &
+              "VALUES (@ID_cb, @Ma_cb, @Ho_ten, @Dien_thoai, @Ngay_sinh, @Active, @ID_bm, @ID_chuc_vu, @ID_chuc_danh, @ID_hoc_vi, @ID_hoc_ham, @ID_khoa, @id_gioi_tinh, @Email, @Thinh_giang)", Params(o))
             mLastID_cb = o.ID_cb
         End Sub
 
@@ -68,7 +68,7 @@ Namespace ESS.Bussines
 
         Public Sub Update_GiangVien(o As GiangVien)
             X("UPDATE PLAN_GiaoVien SET Ma_cb = @Ma_cb, Ho_ten = @Ho_ten, Dien_thoai = @Dien_thoai, Ngay_sinh = @Ngay_sinh, Active = @Active, ID_bm = @ID_bm, ID_chuc_vu = @ID_chuc_vu, " &
-              "ID_chuc_danh = @ID_chuc_danh, ID_hoc_vi = @ID_hoc_vi, ID_hoc_ham = @ID_hoc_ham, id_khoa = @ID_khoa, id_gioi_tinh = @id_gioi_tinh WHERE ID_cb = @ID_cb", Params(o))
+              "ID_chuc_danh = @ID_chuc_danh, ID_hoc_vi = @ID_hoc_vi, ID_hoc_ham = @ID_hoc_ham, id_khoa = @ID_khoa, id_gioi_tinh = @id_gioi_tinh, Email = @Email, Thinh_giang = @Thinh_giang WHERE ID_cb = @ID_cb", Params(o))
         End Sub
 
         Public Sub Delete_GiangVien(ID_cb As String)
