@@ -88,9 +88,9 @@ Public Class lorlaVia_KiemTraRangBuocMon
             If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
                 Dim objHS As New HoSo_BLL
                 mID_sv = objHS.GetID_SV(txtMa_sv.Text)
-                ' On a miss mID_sv stays "-1", which is shorter than 36, so the check button stops
-                ' at the student step.
-                If mID_sv = "-1" Then
+                ' On a miss mID_sv is "" (as the registration screen also reads it), which is shorter
+                ' than 36, so the check button stops at the student step.
+                If mID_sv = "" Then
                     lbThongTinSinhVien.Text = "Không tìm thấy dữ liệu sinh viên phù hợp theo mã này"
                     Exit Sub
                 Else
