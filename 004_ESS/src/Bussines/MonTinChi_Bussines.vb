@@ -199,8 +199,13 @@ Namespace ESS.Bussines
             "ID_cb, ID_cb2, ID_cb3, ID_cb4, ID_cb5, ID_phong, ID_kh_mon, Nhom_nganh, Nhom_chuyen_nganh, Nhom_dang_ky, Loai_lop, ID_lop_con, He_so_ngoai_gio, is_MienHoc"
 
         ' Adds the class (the next STT_lop of its subject when none is given), with the administrative classes of ID_lops as its registration scope.
+        ' A class linked to a lecture class (ID_lop_lt) is one of its practice groups, named after it when no name is given.
         Public Function ThemMoi_ESSLopTinChi(o As ESSLopTinChi) As Integer
             If o.STT_lop <= 0 Then o.STT_lop = N(S("SELECT ISNULL(MAX(STT_lop),0) + 1 FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = @m", P("@m", o.ID_mon_tc)))
+            If o.ID_lop_lt > 0 Then
+                o.isThuc_hanh = True
+                If String.IsNullOrEmpty(o.Ten_lop_hp) Then o.Ten_lop_hp = Str(S("SELECT Ten_lop_hp FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = @l", P("@l", o.ID_lop_lt))) & " - N" & o.STT_lop
+            End If
             o.ID_lop_tc = N(S("INSERT INTO PLAN_LopTinChi_TC (" & LopCols & ", Huy_lop) VALUES (@" & LopCols.Replace(", ", ", @") & ", 0); SELECT SCOPE_IDENTITY()", LopParams(o).ToArray))
             For Each s As String In If(o.ID_lops, "").Split(","c)
                 If IsNumeric(s) AndAlso Not CheckExist_tkbPhamViDangKyLop(o.ID_lop_tc, CInt(s)) Then ThemMoi_ESStkbPhamViDangKyLop(o.ID_lop_tc, CInt(s))
