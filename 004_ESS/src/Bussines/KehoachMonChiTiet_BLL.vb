@@ -336,7 +336,8 @@ Namespace ESS.Bussines
             If dt.Rows.Count = 0 OrElse ids.Count = 0 Then Return dt
             Dim ps As New List(Of SqlParameter)
             Dim kms As String = String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) r("ID_kh_mon").ToString))
-            Dim det As DataTable = Q("SELECT ID_kh_mon, ID_kh_tuan, So_tiet, Phan_doan FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & InList("km", kms, ps) & ")", ps.ToArray)
+            ' A week stored with its theory / practice periods only (as the year copy stores it) holds their sum.
+            Dim det As DataTable = Q("SELECT ID_kh_mon, ID_kh_tuan, ISNULL(So_tiet, ISNULL(So_tiet_ly_thuyet, 0) + ISNULL(So_tiet_thuc_hanh, 0)) AS So_tiet, Phan_doan FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & InList("km", kms, ps) & ")", ps.ToArray)
             Dim byMon = dt.Rows.Cast(Of DataRow).GroupBy(Function(r) N(r("ID_kh_mon"))).ToDictionary(Function(g) g.Key, Function(g) g.First)
             For Each c As DataRow In det.Rows
                 Dim col As String = "T." & N(c("ID_kh_tuan"))
