@@ -133,11 +133,16 @@ Namespace ESS.Bussines
                      P("@ng", Nguong), P("@he", N(ID_he)), P("@a", N(Khoa_hoc1)), P("@b", If(N(Khoa_hoc2) = 0, 9999, N(Khoa_hoc2))))
         End Function
 
-        ' Subjects (with credits and campus) that failed / low-passed students of the intakes need: Tong_so_sinhvien and So_lop_mo (classes of up to 50).
+        ' Subjects (with credits and campus) that failed / low-passed students of the intakes need: to retake (HocLai, below 4) or improve (caithiendiem,
+        ' below 5.5) in their main (n1) or second programme (n2), Tong_so_sinhvien and So_lop_mo (classes of up to 50).
         Public Function ThongKeSoLieuDuBao_MoLopTinChi(ID_he As Object, Tu_khoa As Integer, Den_khoa As Integer) As DataTable
-            Dim dt As DataTable = Q("SELECT ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh AS So_tin_chi, ISNULL(c.ID_co_so_dt,0) AS ID_co_so, COUNT(*) AS Tong_so_sinhvien " &
-                "FROM STU_DanhSach ds JOIN STU_Lop c ON c.ID_lop = ds.ID_lop JOIN PLAN_ChuongTrinhDaoTaoChiTiet ct ON ct.ID_dt = c.ID_dt JOIN dmMonHoc dm ON dm.ID_mon = ct.ID_mon " &
-                "WHERE ds.Trang_thai = 0 AND c.ID_he = @he AND c.Khoa_hoc BETWEEN @tu AND @den AND " & Best & " < 5.5 GROUP BY ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh, c.ID_co_so_dt ORDER BY dm.Ten_mon",
+            Dim so = Function(prog As String, cond As String) "SUM(CASE WHEN ct.ID_dt = " & prog & " AND " & Best & " " & cond & " THEN 1 ELSE 0 END)"
+            Dim dt As DataTable = Q("SELECT ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh AS So_tin_chi, ISNULL(c.ID_co_so_dt,0) AS ID_co_so, ISNULL(c.ID_co_so_dt,0) AS ID_co_so_dt, cs.Ten_co_so, " &
+                so("c.ID_dt", "< 4") & " AS so_sv_n1_HocLai, " & so("ds.ToChuyenNganh", "< 4") & " AS so_sv_n2_HocLai, " & so("c.ID_dt", ">= 4") & " AS so_sv_n1_caithiendiem, " &
+                so("ds.ToChuyenNganh", ">= 4") & " AS so_sv_n2_caithiendiem, COUNT(*) AS Tong_so_sinhvien " &
+                "FROM STU_DanhSach ds JOIN STU_Lop c ON c.ID_lop = ds.ID_lop JOIN PLAN_ChuongTrinhDaoTaoChiTiet ct ON ct.ID_dt IN (c.ID_dt, ds.ToChuyenNganh) JOIN dmMonHoc dm ON dm.ID_mon = ct.ID_mon " &
+                "LEFT JOIN dmCoSoDaoTao cs ON cs.ID_co_so = c.ID_co_so_dt " &
+                "WHERE ds.Trang_thai = 0 AND c.ID_he = @he AND c.Khoa_hoc BETWEEN @tu AND @den AND " & Best & " < 5.5 GROUP BY ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh, c.ID_co_so_dt, cs.Ten_co_so ORDER BY dm.Ten_mon",
                 P("@he", N(ID_he)), P("@tu", Tu_khoa), P("@den", Den_khoa))
             dt.Columns.Add("So_lop_mo", GetType(Integer))
             For Each r As DataRow In dt.Rows
