@@ -10,8 +10,8 @@ Namespace ESS.Bussines
             "JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon LEFT JOIN PLAN_GiaoVien gv ON gv.ID_cb = sk.ID_cb LEFT JOIN dmPhongHoc p ON p.ID_phong = sk.ID_phong "
 
         Private Shared Function Busy(where As String) As DataTable
-            Return ESSConnect.Connect.SelectTable("SELECT sk.ID, t.Tuan_thu, sk.Thu, sk.Tiet, sk.So_tiet, sk.Ca_hoc, l.ID_lop, l.Ten_lop, m.Ky_hieu, m.Ten_mon, gv.ID_cb, gv.Ho_ten, p.ID_phong, p.So_phong " &
-                                                  Src & "WHERE " & where & " ORDER BY t.Tuan_thu, sk.Thu, sk.Tiet")
+            Return ESSConnect.Connect.SelectTable("SELECT sk.ID, t.Tuan_thu, sk.Thu, sk.Tiet, sk.So_tiet, sk.Ca_hoc, l.ID_lop, l.Ten_lop, m.Ky_hieu, m.Ten_mon, gv.ID_cb, gv.Ma_cb, gv.Ho_ten, p.ID_phong, p.So_phong, p.ID_tang, nha.Ten_nha " &
+                                                  Src & "LEFT JOIN dmToaNha nha ON nha.ID_nha = p.ID_nha WHERE " & where & " ORDER BY t.Tuan_thu, sk.Thu, sk.Tiet")
         End Function
 
         Public Function TimKiemLopDangHoc(where As String) As DataTable
@@ -28,7 +28,7 @@ Namespace ESS.Bussines
 
         ' Classes matching dk_lop that have no session matching dk_tkb.
         Public Function TimKiemLopRoi(dk_tkb As String, dk_lop As String) As DataTable
-            Return ESSConnect.Connect.SelectTable("SELECT l.ID_lop, l.Ten_lop, l.Khoa_hoc, l.So_sv FROM STU_Lop l WHERE ISNULL(l.Ra_truong,0) = 0 AND " & dk_lop &
+            Return ESSConnect.Connect.SelectTable("SELECT l.ID_lop, l.Ten_lop, l.Khoa_hoc, l.So_sv, he.Ten_he, kh.Ten_khoa FROM STU_Lop l LEFT JOIN dmHe he ON he.ID_he = l.ID_he LEFT JOIN dmKhoa kh ON kh.ID_khoa = l.ID_khoa WHERE ISNULL(l.Ra_truong,0) = 0 AND " & dk_lop &
                 " AND NOT EXISTS (SELECT 1 " & Src.Replace("JOIN STU_Lop l ON l.ID_lop = km.ID_lop", "JOIN STU_Lop l2 ON l2.ID_lop = km.ID_lop") & "WHERE km.ID_lop = l.ID_lop AND " & dk_tkb & ") ORDER BY l.Ten_lop")
         End Function
 
@@ -38,7 +38,8 @@ Namespace ESS.Bussines
         End Function
 
         Public Function TimKiemPhongRoi(dk_tkb As String, dk_pho As String) As DataTable
-            Return ESSConnect.Connect.SelectTable("SELECT p.ID_phong, p.So_phong, p.Suc_chua, p.ID_nha FROM dmPhongHoc p WHERE " & dk_pho &
+            Return ESSConnect.Connect.SelectTable("SELECT p.ID_phong, p.So_phong, p.Suc_chua AS So_sv, p.ID_tang, nha.Ten_nha, lp.Ten_loai_phong, p.Thiet_bi FROM dmPhongHoc p " &
+                "LEFT JOIN dmToaNha nha ON nha.ID_nha = p.ID_nha LEFT JOIN dmLoaiPhong lp ON lp.ID_loai_phong = p.ID_loai_phong WHERE " & dk_pho &
                 " AND NOT EXISTS (SELECT 1 FROM PLAN_Sukiens sk JOIN PLAN_KeHoachTuan t ON t.ID_kh_tuan = sk.ID_kh_tuan WHERE sk.ID_phong = p.ID_phong AND " & dk_tkb & ") ORDER BY p.So_phong")
         End Function
     End Class
