@@ -7,9 +7,15 @@ Imports ESS.Bussines
 Module Program
     ''' <summary>
     ''' The culture the code is written for, a Vietnamese desktop's: dates day first (dd/MM/yyyy), as its SQL texts read
-    ''' them (CONVERT(..., 103)) and its headers print them; numbers with a decimal point, as its SQL texts take them.
+    ''' them (CONVERT(..., 103), or unconverted on the school's day-first server) and its headers print them; times on the
+    ''' 24-hour clock, which the server reads (not vi-VN's SA/CH); numbers with a decimal point, as its SQL texts take them.
     ''' </summary>
     Public ReadOnly SchoolCulture As New Globalization.CultureInfo("vi-VN") With {.NumberFormat = Globalization.CultureInfo.InvariantCulture.NumberFormat}
+
+    Sub New()
+        SchoolCulture.DateTimeFormat.LongTimePattern = "HH:mm:ss"
+        SchoolCulture.DateTimeFormat.ShortTimePattern = "HH:mm"
+    End Sub
 
     <STAThread>
     Public Sub Main()

@@ -37,7 +37,7 @@ Partial Public Class frmThoiKhoaBieuMain
                 ' The registration period is only inserted when none exists for this semester, so
                 ' running again adds no second one.
                 If dt_dotDangKy.Rows.Count = 0 Then
-                    mssql = "INSERT INTO PLAN_HocKyDangKy_TC (Dot,Hoc_ky,Nam_hoc,Tu_ngay,Den_ngay,Chon_dang_ky,Ky_phu) VALUES (1," + HocKySql() + ",'" + NamHocSql() + "','" + Format(tu_ngay, "MM/dd/yyyy") + "','" + Format(den_ngay, "MM/dd/yyyy") + "',0,0)"
+                    mssql = "INSERT INTO PLAN_HocKyDangKy_TC (Dot,Hoc_ky,Nam_hoc,Tu_ngay,Den_ngay,Chon_dang_ky,Ky_phu) VALUES (1," + HocKySql() + ",'" + NamHocSql() + "','" + Format(tu_ngay, "dd/MM/yyyy") + "','" + Format(den_ngay, "dd/MM/yyyy") + "',0,0)"
                     objDM.Execute(mssql)
                 End If
 

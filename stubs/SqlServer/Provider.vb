@@ -1,6 +1,7 @@
 ' Stand-in for the SQL Server ADO.NET provider (System.Data.SqlClient): a DbProviderFactory registered in App.config
 ' whose commands take T-SQL, rewrite it to PostgreSQL (TSqlBatch) and run it through Npgsql on a local PostgreSQL.
-' The connection string is Npgsql's (Host=127.0.0.1;Port=...;Database=...;Username=...).
+' The connection string is Npgsql's (Host=127.0.0.1;Port=...;Database=...;Username=...). Its connections read a date
+' text day first, as the school's server does (dateformat dmy).
 Imports System.Data.Common
 Imports Npgsql
 
@@ -76,6 +77,10 @@ Namespace SqlServerStandIn
         Public Overrides Sub Open()
             Pg.Open()
             PgSetup.Ensure(Pg)
+            ' the school's server (dateformat dmy) reads a date text without a CONVERT style day first
+            Using cmd As New NpgsqlCommand("SET DateStyle = 'ISO, DMY'", Pg)
+                cmd.ExecuteNonQuery()
+            End Using
         End Sub
         Public Overrides Sub Close()
             Pg.Close()

@@ -102,6 +102,85 @@ Public Class CultureAndSummaryTests
         End Try
     End Sub
 
+    ' 517 in timetable mode with its date filter ticked: the lecturer's periods of the weeks inside the range. The dates
+    ' (with the time of day a picker keeps) go into the SQL as text, day first, as the school's server reads them.
+    <Fact>
+    Public Sub ThongKeGioGiang_DateFilterTicked_ListsThePeriodsOfTheWeeksInTheRange()
+        Const namHoc As String = "2062-2063"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn lọc ngày')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'LN-CB1', N'LN-CB1', N'Giảng viên lọc ngày', " & idBm & ", 1)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'LN-LOP1', 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LN-M1', N'Môn lọc ngày')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', N'LN-CB1')")
+        ' 3 periods in week 1 (2090-09-04..10), 2 in week 2 (2090-09-11..17)
+        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, Ca_hoc) VALUES (" & idKhMon & ", " & plan(1) & ", 2, 1, 3, N'LN-CB1', 0), (" & idKhMon & ", " & plan(2) & ", 2, 1, 2, N'LN-CB1', 0)")
+        Try
+            Dim periods As List(Of String) = Nothing
+            RunStart(Sub(main)
+                         Entry(main, "frmThongKeGioGiang").PerformClick()
+                         Dim frm = main.MdiChildren.OfType(Of frmThongKeGioGiang)().Single()
+                         frm.cmbNam_hoc.SelectedValue = plan(0)
+                         frm.cmbID_bm.SelectedValue = idBm
+                         frm.dtpTu_ngay.Value = New Date(2090, 9, 5, 8, 15, 0)
+                         frm.dtpTu_ngay.Checked = True
+                         frm.dtpDen_ngay.Value = New Date(2090, 9, 17, 16, 45, 0)
+                         frm.dtpDen_ngay.Checked = True
+                         frm.cmdThongKe.PerformClick()
+                         periods = CType(frm.grdViewKetQua.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Ho_ten")) & ":" & CInt(r("Tongso_tiet"))).ToList()
+                     End Sub)
+            Assert.Equal({"Giảng viên lọc ngày:2"}, periods)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'LN-CB1'")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
+    ' 407 "Tạo phòng thi" of the detailed exam plan, then the subject's "Cập nhật kế hoạch thi": the exam's day and time
+    ' as picked are stored (the SQL takes them as text, day first, as the school's server reads them).
+    <Fact>
+    Public Sub KeHoachThi_LapKeHoachChiTiet_StoresTheExamsDayAndTime()
+        Dim k = RegistrationTests.MakeData()
+        Dim year As Integer = Date.Today.Year + 3
+        Connect.Execute("UPDATE PLAN_HocKyDangKy_TC SET Nam_hoc = N'" & year & "-" & (year + 1) & "' WHERE Ky_dang_ky = " & k("ky"))
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_lop_tc, ID_sv, Duyet, Huy_dang_ky) VALUES (" & k("ltc") & ", N'DK-SV1', 1, 0)")
+        Dim ngayThi As New Date(year, 12, 15, 14, 30, 0)
+        Try
+            RunStart(Sub(main)
+                         Entry(main, "lorlaVia_KeHoachThi_TongHop").PerformClick()
+                         Dim tongHop = main.MdiChildren.OfType(Of lorlaVia_KeHoachThi_TongHop)().Single()
+                         DirectoryScreenTests.Steps(Sub() tongHop.cmdkeHoachThi_View.PerformClick(), "",
+                                                    Sub(f)
+                                                        Dim tq = CType(f, lorlaVia_KeHoachThiChiTiet_TongQuat)
+                                                        tq.cmbHoc_ky.SelectedValue = 1
+                                                        tq.cmbNam_hoc.SelectedValue = year
+                                                        tq.cmdkeHoachThi_View.PerformClick()
+                                                    End Sub,
+                                                    Sub(f)
+                                                        Dim ct = CType(f, lorlaVia_KeHoachThi_LapKeHoachChiTiet_HPTinChi)
+                                                        ct.cmbID_mon.SelectedValue = k("mon")
+                                                        ct.cmbID_hoc_phan.SelectedValue = k("montc")
+                                                        ct.cmbHinh_thuc_thi.SelectedIndex = 0
+                                                        ct.cmbDot_thi.SelectedIndex = 0
+                                                        ct.cmbLan_thi.SelectedIndex = 0
+                                                        ct.cmbCap_tiet.SelectedIndex = 2
+                                                        ct.dtpNgay_thi.Value = ngayThi
+                                                        ct.dtpNgay_thi.Checked = True
+                                                        ct.cndSave.PerformClick()
+                                                    End Sub)
+                     End Sub)
+            Assert.Equal(ngayThi, CDate(Connect.ExecuteScalar("SELECT Ngay_thi FROM MARK_TochucThi_TC WHERE ID_mon_tc = " & k("montc"))))
+        Finally
+            Connect.Execute("DELETE FROM MARK_TochucThi_TC WHERE ID_mon_tc = " & k("montc"))
+            RegistrationTests.Remove(k)
+        End Try
+    End Sub
+
     ' 101 "Xuất excel" writes the year plan's grid, then fails to open the file (Process.Start): the start shows that
     ' error, as .NET Framework does, and the program goes on.
     <Fact>

@@ -131,7 +131,10 @@ Public Class ExamSetupTests
         Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", 990031, 1, 0)" & vbCrLf &
                         "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", N'990031', 1, 0)" & vbCrLf &
                         "INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990031', 1, 0, '" & year & "-12-10', 93)")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Try
+            ' the screen hands the shift's date to its SQL as text, written as the school's computers write it
+            Threading.Thread.CurrentThread.CurrentCulture = Program.SchoolCulture
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_GanCanBoCoiThiDuKien(), answer As New Dialogs()
                 frm.Show()
@@ -152,6 +155,7 @@ Public Class ExamSetupTests
                 Assert.Empty(answer.Seen)
             End Using
         Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
             Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet WHERE ID_gan_du_kien IN (SELECT ID_gan_du_kien FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & ")" & vbCrLf &
                             "DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv = " & dv & vbCrLf &
                             "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & dot & vbCrLf &
