@@ -280,7 +280,7 @@ Public Class StatisticsTests
                 tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = ids(6))
                 frm.cmdTongHop.PerformClick()
                 Dim row = CType(frm.grdLopTinChi.DataSource, DataView).Cast(Of DataRowView)().Single()
-                Assert.Equal({"TK01", "1"}, {row("Ky_hieu"), row("So_sv_dang_ky").ToString()})
+                Assert.Equal({"TK01", "1"}, {row("Ky_hieu"), row("So_sv").ToString()})
                 Using reader As New PreviewReader()
                     frm.cmdPrint.PerformClick()
                     Assert.Contains("Môn thống kê", reader.Texts)

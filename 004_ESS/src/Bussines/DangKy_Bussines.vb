@@ -183,7 +183,7 @@ Namespace ESS.Bussines
         ' Registered students per subject of the term (counts), for the forecast report.
         Public Function HienThi_ESSThongKeSVDangKyTinChi(Hoc_ky As Integer, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String) As DataTable
             Dim ps As New List(Of SqlParameter)
-            Return Q("SELECT m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, COUNT(DISTINCT d.ID_sv) AS So_sv_dang_ky, COUNT(DISTINCT l.ID_lop_tc) AS So_lop " & Src &
+            Return Q("SELECT m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, COUNT(DISTINCT d.ID_sv) AS So_sv, COUNT(DISTINCT l.ID_lop_tc) AS So_lop " & Src &
                      "WHERE " & Registered & " AND " & ScopeWhere(ps, Hoc_ky, Nam_hoc, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops) &
                      " GROUP BY m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi ORDER BY dm.Ten_mon", ps.ToArray)
         End Function
@@ -235,7 +235,7 @@ Namespace ESS.Bussines
         End Sub
     End Class
 
-    ' Approval of students' registrations by their advisers (STU_DanhSachLopTinChi.Duyet: 1 approved, 0 waiting, -1 refused).
+    ' Approval of students' registrations by their advisers (STU_DanhSachLopTinChi.Duyet: 1 approved, 0 not; a refusal is 0 with its reason in Ly_do).
     Public Class DuyetDangKySinhVien_Bussines
         Private Shared Function Ds(Hoc_ky As Integer, Nam_hoc As String, ID_lops As String, cond As String) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, ""))}
@@ -250,19 +250,19 @@ Namespace ESS.Bussines
         End Function
 
         Public Function ThongKe_SinhVienKhongDuocPheDuyet(Hoc_ky As Integer, Nam_hoc As String, ID_lops As String) As DataTable
-            Return Ds(Hoc_ky, Nam_hoc, ID_lops, "d.Duyet = -1")
+            Return Ds(Hoc_ky, Nam_hoc, ID_lops, "ISNULL(d.Duyet,0) = 0 AND ISNULL(d.Ly_do,N'') <> N''")
         End Function
 
         Public Function ThongKe_SinhVienChuaDuocPheDuyet(Hoc_ky As Integer, Nam_hoc As String, ID_lops As String) As DataTable
-            Return Ds(Hoc_ky, Nam_hoc, ID_lops, "ISNULL(d.Duyet,0) = 0")
+            Return Ds(Hoc_ky, Nam_hoc, ID_lops, "ISNULL(d.Duyet,0) = 0 AND ISNULL(d.Ly_do,N'') = N''")
         End Function
 
         ' Per advisor and advised class of a faculty (0 = all): students advised, and those whose registrations of the term are approved / refused / waiting.
         Public Function ThongKe_DuyetDangKySinhVien(Hoc_ky As Integer, Nam_hoc As String, ID_khoa As Integer) As DataTable
             Return Q("SELECT u.UserName, u.FullName, c.Ten_lop AS Ten_lop_hc, COUNT(DISTINCT hs.ID_sv) AS So_sv_covan, COUNT(DISTINCT CASE WHEN r.Duyet = 1 THEN r.ID_sv END) AS So_sv_duyet, " &
-                     "COUNT(DISTINCT CASE WHEN r.Duyet = -1 THEN r.ID_sv END) AS So_sv_khong_duyet, COUNT(DISTINCT CASE WHEN ISNULL(r.Duyet,0) = 0 THEN r.ID_sv END) AS So_sv_chua_duyet " &
+                     "COUNT(DISTINCT CASE WHEN ISNULL(r.Duyet,0) = 0 AND r.Ly_do <> N'' THEN r.ID_sv END) AS So_sv_khong_duyet, COUNT(DISTINCT CASE WHEN ISNULL(r.Duyet,0) = 0 AND r.Ly_do = N'' THEN r.ID_sv END) AS So_sv_chua_duyet " &
                      "FROM SYS_NguoiDungCoVanHocTap cv JOIN SYS_NguoiDung u ON u.UserName = cv.UserName JOIN STU_HoSoSinhVien hs ON hs.Ma_sv = cv.Ma_sv JOIN STU_DanhSach ds ON ds.ID_sv = hs.ID_sv " &
-                     "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN (SELECT d.ID_sv, d.Duyet FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc " &
+                     "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN (SELECT d.ID_sv, d.Duyet, ISNULL(d.Ly_do,N'') AS Ly_do FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc " &
                      "JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND ISNULL(d.Huy_dang_ky,0) = 0) r ON r.ID_sv = hs.ID_sv " &
                      "WHERE (@k = 0 OR c.ID_khoa = @k) GROUP BY u.UserName, u.FullName, c.Ten_lop ORDER BY u.FullName, c.Ten_lop", P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@k", ID_khoa))
         End Function
@@ -296,8 +296,8 @@ Namespace ESS.Bussines
         Public Function ThongkeSinhvienDaDangky_BLTH(Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String, Ky_dang_kys As String, So_hoc_trinh As Object) As DataTable
             Dim ps As New List(Of SqlParameter)
             Dim w = Scope(ps, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops)
-            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, c.Ten_lop, dm.Ky_hieu, dm.Ten_mon, l.Ten_lop_hp, l.isThuc_hanh, m.So_tin_chi FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv " &
-                     "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop JOIN STU_DanhSachLopTinChi d ON d.ID_sv = ds.ID_sv JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
+            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, c.Ten_lop, c.Khoa_hoc, he.Ten_he, k.Ten_khoa, dm.Ky_hieu, dm.Ten_mon, l.Ten_lop_hp, l.isThuc_hanh, m.So_tin_chi FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv " &
+                     "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN dmHe he ON he.ID_he = c.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = c.ID_khoa JOIN STU_DanhSachLopTinChi d ON d.ID_sv = ds.ID_sv JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
                      "JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon WHERE " & w & " AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ") ORDER BY c.Ten_lop, hs.Ma_sv, dm.Ten_mon", ps.ToArray)
         End Function
 
@@ -310,13 +310,15 @@ Namespace ESS.Bussines
                      "WHERE d.ID_sv = ds.ID_sv AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ")) ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
 
-        ' Registered students per subject.
+        ' Registered students per subject, with the capacity (So_sv_max) of the subject's classes in the periods.
         Public Function ThongkeSinhvienDangkyTheoHocPhan(Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, Ky_dang_kys As String) As DataTable
             Dim ps As New List(Of SqlParameter)
             Dim w = Scope(ps, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, "")
-            Return Q("SELECT m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, COUNT(DISTINCT d.ID_sv) AS So_sv_dang_ky, COUNT(DISTINCT l.ID_lop_tc) AS So_lop FROM STU_DanhSachLopTinChi d " &
+            Dim ky = Kys(ps, Ky_dang_kys)
+            Return Q("SELECT m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, (SELECT SUM(x.So_sv_max) FROM PLAN_LopTinChi_TC x JOIN PLAN_MonTinChi_TC y ON y.ID_mon_tc = x.ID_mon_tc WHERE y.ID_mon = m.ID_mon AND y.Ky_dang_ky IN (" & ky & ")) AS So_sv_duoc_dk_max, " &
+                     "COUNT(DISTINCT d.ID_sv) AS So_sv_da_dk FROM STU_DanhSachLopTinChi d " &
                      "JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
-                     "JOIN STU_DanhSach ds ON ds.ID_sv = d.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop WHERE " & w & " AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ") " &
+                     "JOIN STU_DanhSach ds ON ds.ID_sv = d.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop WHERE " & w & " AND " & Registered & " AND m.Ky_dang_ky IN (" & ky & ") " &
                      "GROUP BY m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi ORDER BY dm.Ten_mon", ps.ToArray)
         End Function
 
