@@ -98,13 +98,13 @@ Namespace ESS.Bussines
                 P("@nh", If(Nam_hoc, "")), P("@thu", N(Thu)), P("@tu", N(Tu_tuan)), P("@den", If(N(Den_tuan) = 0, 99, N(Den_tuan))), P("@k", N(ID_khoa)))
         End Function
 
-        ' The same for one week ("" year = this object's period).
-        Public Function HienThi_LichGiang_TheoTuan(Nam_hoc As String, Thu As Object, Tuan As Object, ID_khoa As Object) As DataTable
+        ' The same for one week ("" year = this object's period), as a view (its caller exports the grid's DataSource.Table).
+        Public Function HienThi_LichGiang_TheoTuan(Nam_hoc As String, Thu As Object, Tuan As Object, ID_khoa As Object) As DataView
             If String.IsNullOrEmpty(Nam_hoc) Then
                 Return LichGiang("m.Ky_dang_ky = @ky AND (@thu = 0 OR s.Thu = @thu - 2) AND (@t = 0 OR (s.Tu_tuan <= @t AND s.Den_tuan >= @t)) AND (@k = 0 OR bm.ID_khoa = @k)",
-                                 P("@ky", Ky_dang_ky), P("@thu", N(Thu)), P("@t", N(Tuan)), P("@k", N(ID_khoa)))
+                                 P("@ky", Ky_dang_ky), P("@thu", N(Thu)), P("@t", N(Tuan)), P("@k", N(ID_khoa))).DefaultView
             End If
-            Return HienThi_LichGiang_TuTuanDenTuan(Nam_hoc, Thu, Tuan, Tuan, ID_khoa)
+            Return HienThi_LichGiang_TuTuanDenTuan(Nam_hoc, Thu, Tuan, Tuan, ID_khoa).DefaultView
         End Function
 
         ' ---- exams of the year-plan classes ----
