@@ -123,8 +123,9 @@ Namespace ESS.Bussines
             Return o.ID_quy_dinh_dang_ky
         End Function
 
+        ' Updates the rule whose ID the caller sets (its list updates each ticked rule with the dialog's values).
         Public Sub CapNhat_ESSQuyDinhSoTinChi(o As QuyDinhSoTinChi)
-            X("UPDATE PLAN_QuyDinhSoTinChi_TC SET " & String.Join(", ", Cols.Split(","c).Select(Function(c) c.Trim & " = @" & c.Trim)) & " WHERE " & Key, Params(o))
+            X("UPDATE PLAN_QuyDinhSoTinChi_TC SET " & String.Join(", ", Cols.Split(","c).Select(Function(c) c.Trim & " = @" & c.Trim)) & " WHERE ID_quy_dinh_dang_ky = @ID_quy_dinh_dang_ky", Params(o))
         End Sub
 
         Public Sub QuyDinhSoTinChi_TC_Update(o As QuyDinhSoTinChi)
@@ -151,7 +152,9 @@ Namespace ESS.Bussines
             o.KiemTra_So_hoc_trinh_max_bt = bit("KiemTra_So_hoc_trinh_max_bt") : o.KiemTra_So_hoc_trinh_max_yeu = bit("KiemTra_So_hoc_trinh_max_yeu")
             o.KiemTra_So_hoc_trinh_min_bt = bit("KiemTra_So_hoc_trinh_min_bt") : o.KiemTra_So_hoc_trinh_min_yeu = bit("KiemTra_So_hoc_trinh_min_yeu")
             o.Check_tai_chinh = bit("Check_tai_chinh") : o.So_tien_no_toi_da = dbl("So_tien_no_toi_da")
-            o.Tu_ngay1 = D(r("Tu_ngay1")) : o.Den_ngay1 = D(r("Den_ngay1")) : o.Tu_ngay2 = D(r("Tu_ngay2")) : o.Den_ngay2 = D(r("Den_ngay2"))
+            ' A date not set stays Nothing (the dialog leaves its picker unticked).
+            Dim dn = Function(c As String) If(IsDate(r(c)), CDate(r(c)), New Date?())
+            o.Tu_ngay1 = dn("Tu_ngay1") : o.Den_ngay1 = dn("Den_ngay1") : o.Tu_ngay2 = dn("Tu_ngay2") : o.Den_ngay2 = dn("Den_ngay2")
             o.ID_chuyen_nganh = N(r("ID_chuyen_nganh")) : o.Cho_phep_can_bo_dang_ky = bit("Cho_phep_can_bo_dang_ky")
             If IsDate(r("Can_bo_dang_ky_tu_ngay")) Then o.Can_bo_dang_ky_tu_ngay = CDate(r("Can_bo_dang_ky_tu_ngay"))
             If IsDate(r("Can_bo_dang_ky_den_ngay")) Then o.Can_bo_dang_ky_den_ngay = CDate(r("Can_bo_dang_ky_den_ngay")) : o.Mo_ta = Str(r("Mo_ta"))
@@ -163,7 +166,7 @@ Namespace ESS.Bussines
         End Sub
 
         Public Function DanhSachQuyDinhSoTinChi() As DataTable
-            Return Q("SELECT q.*, h.Ten_he, k.Ten_khoa, N'Đợt ' + CAST(d.Dot AS NVARCHAR(10)) + N' - HK ' + CAST(d.Hoc_ky AS NVARCHAR(10)) + ' ' + d.Nam_hoc AS Ten_ky_dang_ky " &
+            Return Q("SELECT CAST(0 AS BIT) AS Chon, q.*, h.Ten_he, k.Ten_khoa, ISNULL(h.Ten_he, N'') + N', ' + CAST(q.Khoa_hoc AS NVARCHAR(10)) + N', ' + ISNULL(k.Ten_khoa, N'') AS Ten, N'Đợt ' + CAST(d.Dot AS NVARCHAR(10)) + N' - HK ' + CAST(d.Hoc_ky AS NVARCHAR(10)) + ' ' + d.Nam_hoc AS Ten_ky_dang_ky " &
                      "FROM PLAN_QuyDinhSoTinChi_TC q LEFT JOIN dmHe h ON h.ID_he = q.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = q.ID_khoa LEFT JOIN PLAN_HocKyDangKy_TC d ON d.Ky_dang_ky = q.Ky_dang_ky " &
                      "ORDER BY q.Ky_dang_ky DESC, h.Ten_he, k.Ten_khoa, q.Khoa_hoc")
         End Function
