@@ -98,7 +98,7 @@ Namespace ESS.Bussines
                 "dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, m.Ly_thuyet, m.Thuc_hanh, m.Bai_tap, m.Bai_tap_lon, ISNULL(m.Ly_thuyet,0) + ISNULL(m.Thuc_hanh,0) + ISNULL(m.Bai_tap,0) + ISNULL(m.Bai_tap_lon,0) AS Tong_tiet, " &
                 "m.Ky_hieu_lop_tc, l.Ten_lop_hp AS Ten_lop_tc, l.So_sv_min, l.So_sv_max, l.So_tiet_tuan, gv.Ho_ten AS Giao_vien, gv2.Ho_ten AS Giao_vien2, gv3.Ho_ten AS Giao_vien3, p.So_phong AS Phong_hoc, " &
                 "CONCAT(s.Tu_tuan, ' - ', s.Den_tuan) AS Giai_doan, CONCAT(CONVERT(NVARCHAR(10), s.Tu_ngay, 103), ' - ', CONVERT(NVARCHAR(10), s.Den_ngay, 103)) AS Thoi_gian, bm.ID_khoa AS ID_khoa_quan_ly, s.ID_cb, l.ID_cb2 AS ID_CB2, l.ID_cb3 AS ID_CB3, s.Ca_hoc, s.ID_lop_tc, " &
-                "s.ID, l.Ten_lop_hp, l.STT_lop, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, CASE WHEN l.isThuc_hanh = 1 THEN N'T.hành' ELSE N'L.Thuyết' END AS Tinh_chat, l.Lock_lop_tc, m.ID_co_so_dao_tao AS ID_co_so, CAST(0 AS BIT) AS Changed, CAST(0 AS BIT) AS isChangedHeSo, m.He_so, l.He_so_ngoai_gio, m.So_tin_chi_lt, m.So_tin_chi_th, l.Loai_lop, ISNULL(l.is_MienHoc, 0) AS Is_MienHoc, ISNULL(k.Hoc_tu_nguyen, 0) AS Tu_nguyen, ISNULL(sl.isLop_chat_luong_cao, 0) AS isLop_chat_luong_cao, l.So_tiet_tuan / 5 AS So_buoi_tuan, m.ID_mon, m.So_tin_chi, " &
+                "s.ID, l.Ten_lop_hp, l.STT_lop, l.Nhom_nganh, l.ID_lops, l.ID_lop_lt, l.isThuc_hanh, CASE WHEN l.isThuc_hanh = 1 THEN N'T.hành' ELSE N'L.Thuyết' END AS Tinh_chat, l.Lock_lop_tc, m.ID_co_so_dao_tao AS ID_co_so, CAST(0 AS BIT) AS Changed, CAST(0 AS BIT) AS isChangedHeSo, m.He_so, l.He_so_ngoai_gio, m.So_tin_chi_lt, m.So_tin_chi_th, l.Loai_lop, ISNULL(l.is_MienHoc, 0) AS Is_MienHoc, ISNULL(k.Hoc_tu_nguyen, 0) AS Tu_nguyen, ISNULL(sl.isLop_chat_luong_cao, 0) AS isLop_chat_luong_cao, l.So_tiet_tuan / 5 AS So_buoi_tuan, m.ID_mon, m.So_tin_chi, " &
                 "s.Thu, s.Tiet, s.So_tiet, s.ID_phong, p.So_phong, gv.Ho_ten, s.Tu_tuan, s.Den_tuan, s.Loai_tiet, s.Da_xep_lich, " &
                 "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS Si_so, " &
                 "(SELECT COUNT(*) FROM PLAN_LopTinChi_TC g WHERE g.ID_lop_lt = l.ID_lop_tc AND g.ID_lop_tc <> l.ID_lop_tc) AS So_nhom, " &
@@ -149,7 +149,7 @@ Namespace ESS.Bussines
                 Dim what As String = Str(r("Ten_mon")) & " (" & Str(r("Ten_lop_hp")) & ")"
                 If N(ID_phong) > 0 AndAlso o.ID_phong = N(ID_phong) Then Msg = "Trùng phòng " & Str(r("So_phong")) & " với " & what : Return 1
                 If Str(ID_cb) <> "" AndAlso Str(ID_cb) <> "0" AndAlso o.ID_cb = Str(ID_cb) Then Msg = "Trùng giảng viên " & Str(r("Ho_ten")) & " với " & what : Return 2
-                If o.ID_lop_tc <> ds_sukiens.Items(idx_sk).ID_lop_tc AndAlso LopsOf(i).Any(Function(x) mine.Contains(x)) Then Msg = "Trùng lịch lớp với " & what : Return 3
+                If o.ID_lop_tc = ds_sukiens.Items(idx_sk).ID_lop_tc OrElse LopsOf(i).Any(Function(x) mine.Contains(x)) Then Msg = "Trùng lịch lớp với " & what : Return 3
             Next
             Return 0
         End Function
