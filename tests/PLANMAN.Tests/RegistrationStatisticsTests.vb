@@ -1,0 +1,308 @@
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Jobs whose library result had to match what the calling screen reads: registration statistics (501, 503, 508),
+' the weekly teaching list's export (218), the credit-count rules (318) and credit-class scheduling (202).
+<Collection("Program")>
+Public Class RegistrationStatisticsTests
+    Private Shared ReadOnly NamHoc As String = (Date.Now.Year + 5) & "-" & (Date.Now.Year + 6)
+
+    Private Shared Function NewId(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    ''' <summary>StatisticsTests' registration data (a class of two students TK1, TK2; TK1 registered, TK2 cancelled) around the body.</summary>
+    Private Shared Sub WithRegistrations(body As Action(Of Integer()))
+        Dim helper = Function(name As String) GetType(StatisticsTests).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim ids = CType(helper("NewRegistrations").Invoke(Nothing, Nothing), Integer())
+        Try
+            Assert.True(Program.SignIn("admin"))
+            body(ids)
+        Finally
+            helper("DeleteRegistrations").Invoke(Nothing, {ids})
+        End Try
+    End Sub
+
+    Private Shared Sub PickLevel(tree As TreeView, idHe As Integer)
+        tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = idHe)
+    End Sub
+
+    ' ---- 501 lorlaVia_ThongKeDangKy ----
+
+    <Fact>
+    Public Sub ThongKeDangKy_BySubject_ShowsTheCapacityAndTheRegisteredCount()
+        WithRegistrations(Sub(ids)
+                              Connect.Execute("UPDATE PLAN_LopTinChi_TC SET So_sv_max = 40 WHERE ID_lop_tc = " & ids(3))
+                              Using frm As New lorlaVia_ThongKeDangKy(), answer As New Dialogs()
+                                  frm.Show()
+                                  frm.cmbHoc_ky.SelectedValue = 1
+                                  frm.cmbNam_hoc.SelectedValue = NamHoc
+                                  frm.luDot.EditValue = ids(0)
+                                  PickLevel(frm.trvLop.trvLop, ids(6))
+                                  frm.mnuDangkyHocphan.PerformClick()
+                                  Dim v = frm.grvDanhSach
+                                  Assert.Equal(1, v.DataRowCount)
+                                  Assert.Equal({"TK01", "Môn thống kê", "3", "40", "1"}, v.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().Select(Function(c) CStr(v.GetRowCellValue(0, c.FieldName))))
+                                  Assert.Empty(answer.Seen)
+                              End Using
+                          End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThongKeDangKy_BaoLuuThoiHoc_PrintsTheListedStudents()
+        WithRegistrations(Sub(ids)
+                              Using frm As New lorlaVia_ThongKeDangKy()
+                                  frm.Show()
+                                  frm.cmbHoc_ky.SelectedValue = 1
+                                  frm.cmbNam_hoc.SelectedValue = NamHoc
+                                  frm.luDot.EditValue = ids(0)
+                                  PickLevel(frm.trvLop.trvLop, ids(6))
+                                  frm.cmdThongKeDanhSach_BLTH.PerformClick()
+                                  Using m As New TimetableGridTests.Modals()
+                                      frm.cmddsDaDangKyBLTH.PerformClick()
+                                      Assert.Contains("Nguyễn Văn An", m.Texts)
+                                      Assert.Contains("Hệ thống kê", m.Texts)
+                                  End Using
+                              End Using
+                          End Sub)
+    End Sub
+
+    ' ---- 503 lorlaVia_ThongKeDangKy_CoVanHocTap ----
+
+    <Fact>
+    Public Sub ThongKeDangKy_CoVanHocTap_CountsApprovedAndRefusedApart_AndListsOnlyTheRefused()
+        WithRegistrations(Sub(ids)
+                              ' TK1 approved; TK2's registration refused as the class screen stores it (not approved, with the reason)
+                              Connect.Execute("UPDATE STU_DanhSachLopTinChi SET Duyet = 1 WHERE ID_sv = N'TK1'")
+                              Connect.Execute("UPDATE STU_DanhSachLopTinChi SET Huy_dang_ky = 0, Duyet = 0, Ly_do = N'Nợ học phí' WHERE ID_sv = N'TK2'")
+                              Connect.Execute("INSERT INTO SYS_NguoiDung (UserID, UserName, FullName) VALUES (N'00000000-0000-0000-0000-0000000000f3', N'TK-CV3', N'Cố vấn duyệt')")
+                              Connect.Execute("INSERT INTO SYS_NguoiDungCoVanHocTap (Ma_sv, UserName) VALUES (N'TK1', N'TK-CV3'), (N'TK2', N'TK-CV3')")
+                              Try
+                                  Using frm As New lorlaVia_ThongKeDangKy_CoVanHocTap(), answer As New Dialogs()
+                                      frm.Show()
+                                      frm.cmbHoc_ky.SelectedValue = 1
+                                      frm.cmbNam_hoc.SelectedValue = NamHoc
+                                      frm.mnuCovanPheduyet.PerformClick()
+                                      Dim row = CType(frm.fg.DataSource, DataTable).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("UserName")) = "TK-CV3")
+                                      Assert.Equal({"2", "1", "1", "0"}, {"So_sv_covan", "So_sv_duyet", "So_sv_khong_duyet", "So_sv_chua_duyet"}.Select(Function(c) row(c).ToString()))
+                                      PickLevel(frm.trvLop.trvLop, ids(6))
+                                      frm.mnuSinhvienKhongduocPheduyet.PerformClick()
+                                      Dim refused = CType(frm.fg.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                                      Assert.Equal({"TK2", "Nợ học phí"}, {refused("Ma_sv"), refused("Ly_do")})
+                                      Assert.Empty(answer.Seen)
+                                  End Using
+                              Finally
+                                  Connect.Execute("DELETE FROM SYS_NguoiDungCoVanHocTap WHERE UserName = N'TK-CV3'")
+                                  Connect.Execute("DELETE FROM SYS_NguoiDung WHERE UserName = N'TK-CV3'")
+                              End Try
+                          End Sub)
+    End Sub
+
+    ' ---- 508 lorlaVia_ThongKeDangKy_TinChiDuBao ----
+
+    <Fact>
+    Public Sub ThongKeDangKy_TinChiDuBao_ShowsTheStudentCountInItsColumn()
+        WithRegistrations(Sub(ids)
+                              Using frm As New lorlaVia_ThongKeDangKy_TinChiDuBao()
+                                  frm.Show()
+                                  frm.cmbHoc_ky.SelectedValue = 1
+                                  frm.cmbNam_hoc.SelectedValue = NamHoc
+                                  PickLevel(frm.trvLop.trvLop, ids(6))
+                                  frm.cmdTongHop.PerformClick()
+                                  Dim row = frm.grdLopTinChi.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Not r.IsNewRow)
+                                  Assert.Equal({"TK01", "1"}, {CStr(row.Cells(frm.Ky_hieu.Index).Value), CStr(row.Cells(frm.So_sv.Index).Value)})
+                              End Using
+                          End Sub)
+    End Sub
+
+    ' ---- 218 lorlaVia_Xem_LichGiang_TuanThu ----
+
+    <Fact>
+    Public Sub XemLichGiangTuanThu_XuatExcell_WritesTheListShown()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim sk = CInt(Connect.ExecuteScalar("SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3)))
+        Connect.Execute("INSERT INTO PLAN_SuKienTinChi_TC_KhauBai (ID_su_kien, Tuan_thu, So_tiet_lt, So_tiet_th, ID_phong_lich_giang) VALUES (" & sk & ", 1, 3, 0, 0)")
+        Dim file = IO.Path.Combine(Application.StartupPath, "temp0.xls")
+        Dim texts = Function()
+                        Using pkg As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                            Return pkg.Workbook.Worksheets.SelectMany(Function(ws) ws.Cells.Select(Function(c) c.Text)).ToList()
+                        End Using
+                    End Function
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_Xem_LichGiang_TuanThu(), answer As New Dialogs()
+                frm.Show()
+                ' the list the screen opens with
+                IO.File.Delete(file)
+                frm.btnExcell.PerformClick()
+                Assert.Contains("Ten_lop_hp", texts())
+                ' and the one loaded for the chosen weeks
+                frm.cmbNamHoc.SelectedValue = 2030
+                frm.cmbTu_tuan.SelectedValue = ids(1)
+                frm.cmbDen_tuan.SelectedValue = ids(2)
+                frm.cmbThu.SelectedIndex = 1
+                frm.btnLoad_data.PerformClick()
+                IO.File.Delete(file)
+                frm.btnExcell.PerformClick()
+                Assert.Contains("TKB-TC.1", texts())
+            End Using
+        Finally
+            For i As Integer = 0 To 20
+                IO.File.Delete(IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls"))
+            Next
+            Connect.Execute("DELETE FROM PLAN_SuKienTinChi_TC_KhauBai WHERE ID_su_kien = " & sk)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    ' ---- 318 lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach ----
+
+    ''' <summary>Three rules (intakes 46, 47, 48) of a level and faculty, first period only; the screen open on them. Gives {level, faculty, period}.</summary>
+    Private Shared Sub WithRules(body As Action(Of lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach, Integer()))
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ quy định sửa')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa quy định sửa')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'2092-2093', 1)")
+        For Each kh In {46, 47, 48}
+            Connect.Execute("INSERT INTO PLAN_QuyDinhSoTinChi_TC (Ky_dang_ky, ID_he, ID_khoa, Khoa_hoc, So_hoc_trinh_max_bt, So_hoc_trinh_max_yeu, So_hoc_trinh_min_bt, So_hoc_trinh_min_yeu, Tu_ngay1, Den_ngay1) " &
+                            "VALUES (" & ky & ", " & idHe & ", " & idKhoa & ", " & kh & ", 25, 14, 10, 8, '2092-08-01', '2092-08-15')")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach()
+                frm.Show()
+                body(frm, {idHe, idKhoa, ky})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
+    ''' <summary>Ticks and focuses the screen's row of the rule of intake kh.</summary>
+    Private Shared Sub Tick(frm As lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach, idHe As Integer, kh As Integer)
+        Dim v = frm.grvDanhSach
+        Dim h = Enumerable.Range(0, v.DataRowCount).Single(Function(r) CInt(v.GetRowCellValue(r, "ID_he")) = idHe AndAlso CInt(v.GetRowCellValue(r, "Khoa_hoc")) = kh)
+        v.FocusedRowHandle = h
+        v.SetRowCellValue(h, "Chon", True)
+    End Sub
+
+    <Fact>
+    Public Sub ThietLapThamSo_DangKyTinChi_DanhSach_ShowsEachRulesScope_AndSuaChangesTheTickedRulesWithoutSecondPeriod()
+        WithRules(Sub(frm, ids)
+                      Dim v = frm.grvDanhSach
+                      Dim h = Enumerable.Range(0, v.DataRowCount).First(Function(r) CInt(v.GetRowCellValue(r, "ID_he")) = ids(0))
+                      Assert.Equal("Hệ quy định sửa, 46, Khoa quy định sửa", CStr(v.GetRowCellValue(h, frm.colTen)))
+                      Tick(frm, ids(0), 47)
+                      Tick(frm, ids(0), 46)
+                      Dim seen As New List(Of String)
+                      Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                        Dim d = TryCast(f, lorlaVia_ThietLapThamSo_DangKyTinChi)
+                                                                        If d Is Nothing Then Return False
+                                                                        d.txtSo_tc_max_bt.Text = "30"
+                                                                        d.cmdSave.PerformClick()
+                                                                        If d.Visible Then d.cmdClose.PerformClick()
+                                                                        Return True
+                                                                    End Function)
+                          frm.cmdEdit.PerformClick()
+                          seen = answer.Seen
+                      End Using
+                      Assert.DoesNotContain(seen, Function(s) s.Contains("MinDate"))
+                      Dim rules = Connect.SelectTable("SELECT Khoa_hoc, So_hoc_trinh_max_bt, Tu_ngay2, Den_ngay2 FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & ids(0) & " ORDER BY Khoa_hoc")
+                      Assert.Equal({"46:30::", "47:30::", "48:25::"}, rules.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)))
+                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThietLapThamSo_DangKyTinChi_DanhSach_XoaDeletesTheTickedRule()
+        WithRules(Sub(frm, ids)
+                      Tick(frm, ids(0), 47)
+                      Using answer As New Dialogs("Yes")
+                          frm.cmdDelete.PerformClick()
+                      End Using
+                      Dim left = Connect.SelectTable("SELECT Khoa_hoc FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & ids(0) & " ORDER BY Khoa_hoc")
+                      Assert.Equal({46, 48}, left.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+                      Assert.Equal(2, CType(frm.grvDanhSach.DataSource, DataView).Table.Select("ID_he = " & ids(0)).Length)
+                  End Sub)
+    End Sub
+
+    ' ---- 202 lorlaVia_ThoiKhoaBieuMain ----
+
+    ''' <summary>The timetable screen with the period of credit class tc opened.</summary>
+    Private Shared Sub OpenPeriod(frm As lorlaVia_ThoiKhoaBieuMain, tc As Integer())
+        frm.Show()
+        Using answer As New TimetableGridTests.Modals(Function(f)
+                                                          Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
+                                                          If o Is Nothing Then Return False
+                                                          o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030
+                                                          o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
+                                                          Return True
+                                                      End Function)
+            frm.cmdMo.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_XepThuCong_ListsThePeriodsClasses()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThoiKhoaBieuMain()
+                OpenPeriod(frm, tc)
+                Dim shown As New List(Of String)
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieu)
+                                                                  If x Is Nothing Then Return False
+                                                                  ' read and closed once it has loaded (a close asked for while it loads is lost)
+                                                                  Dim t As New Timer With {.Interval = 200}
+                                                                  AddHandler t.Tick, Sub()
+                                                                                         If x.IsDisposed OrElse Not x.Visible Then t.Dispose() : Return
+                                                                                         Dim dv = TryCast(x.fg.DataSource, DataView)
+                                                                                         If dv IsNot Nothing AndAlso shown.Count = 0 Then shown.AddRange(dv.Cast(Of DataRowView)().Select(Function(r) CStr(r("Ten_lop_hp"))))
+                                                                                         x.Close()
+                                                                                     End Sub
+                                                                  t.Start()
+                                                                  Return True
+                                                              End Function)
+                    frm.tbnXepLichHoc.PerformClick()
+                    Assert.DoesNotContain(answer.Seen, Function(s) s.Contains("Nhom_nganh"))
+                End Using
+                Assert.Contains("TKB-TC.1", shown)
+            End Using
+        Finally
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_XepTuDong_PlacesAClassesTwoSessionsOnPeriodsThatDoNotOverlap()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        ' the class's sessions: two unplaced ones (2 and 3 periods) without room or lecturer
+        Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))
+        For Each n In {2, 3}
+            Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & tc(3) & ", -1, -1, " & n & ", 1, 2, 2030, 2030, 0, '2030-09-03', '2030-09-16')")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThoiKhoaBieuMain()
+                OpenPeriod(frm, tc)
+                Using answer As New Dialogs()
+                    frm.XếpThờiKhóaBiểuLớpTínChỉTựĐộngToolStripMenuItem.PerformClick()
+                End Using
+            End Using
+            Dim s = Connect.SelectTable("SELECT Thu, Tiet, So_tiet FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY So_tiet").Rows.Cast(Of DataRow)().Select(Function(r) r.ItemArray.Select(Function(x) CInt(x)).ToArray()).ToList()
+            Assert.All(s, Sub(x) Assert.True(x(0) >= 0 AndAlso x(1) >= 0))
+            Assert.True(s(0)(0) <> s(1)(0) OrElse s(0)(1) + s(0)(2) <= s(1)(1) OrElse s(1)(1) + s(1)(2) <= s(0)(1), "overlapping: " & String.Join(" / ", s.Select(Function(x) String.Join(",", x))))
+        Finally
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+End Class
