@@ -247,33 +247,45 @@ Public Class RegistrationStatisticsTests
     End Sub
 
     <Fact>
-    Public Sub ThoiKhoaBieuMain_XepThuCong_ListsThePeriodsClasses()
+    Public Sub ThoiKhoaBieuMain_XepThuCong_ShowsEachClassesSessionsInItsPeriods_AndDeleteUnplacesThem()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        ' the class's session: Thứ 3, periods 1-3 (shift 1), room P-TKB
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Ca_hoc = 0 WHERE ID_lop_tc = " & tc(3))
+        Dim keyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim click = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_ThoiKhoaBieuMain()
                 OpenPeriod(frm, tc)
-                Dim shown As New List(Of String)
+                Dim shown As String = Nothing
                 Using answer As New TimetableGridTests.Modals(Function(f)
                                                                   Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieu)
                                                                   If x Is Nothing Then Return False
-                                                                  ' read and closed once it has loaded (a close asked for while it loads is lost)
+                                                                  ' used and closed once it has loaded (a close asked for while it loads is lost)
                                                                   Dim t As New Timer With {.Interval = 200}
                                                                   AddHandler t.Tick, Sub()
                                                                                          If x.IsDisposed OrElse Not x.Visible Then t.Dispose() : Return
-                                                                                         Dim dv = TryCast(x.fg.DataSource, DataView)
-                                                                                         If dv IsNot Nothing AndAlso shown.Count = 0 Then shown.AddRange(dv.Cast(Of DataRowView)().Select(Function(r) CStr(r("Ten_lop_hp"))))
+                                                                                         If shown Is Nothing AndAlso TypeOf x.fg.DataSource Is DataView Then
+                                                                                             Dim fg = x.fg
+                                                                                             Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop_tc")) = "TKB-TC.1")
+                                                                                             shown = String.Join(",", {"Ten_lop_tc", "3_1_1", "3_1_3", "3_1_4", "2_1_1"}.Select(Function(c) Convert.ToString(fg(r, c))))
+                                                                                             ' the user clicks one of its periods and presses Delete
+                                                                                             fg.Select(r, fg.Cols.IndexOf("3_1_2"))
+                                                                                             click.Invoke(fg, {EventArgs.Empty})
+                                                                                             keyDown.Invoke(fg, {New KeyEventArgs(Keys.Delete)})
+                                                                                         End If
                                                                                          x.Close()
                                                                                      End Sub
                                                                   t.Start()
                                                                   Return True
                                                               End Function)
                     frm.tbnXepLichHoc.PerformClick()
-                    Assert.DoesNotContain(answer.Seen, Function(s) s.Contains("Nhom_nganh"))
+                    Assert.DoesNotContain(answer.Seen, Function(s) s.StartsWith("Thông báo"))
                 End Using
-                Assert.Contains("TKB-TC.1", shown)
+                Assert.Equal("TKB-TC.1,P-TKB,P-TKB,,", shown)
             End Using
+            Assert.Equal(-1, CInt(Connect.ExecuteScalar("SELECT Thu FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
         Finally
             TimetableScreenTests.DropCreditClass(tc)
             TimetableGridTests.DropPlan(ids)

@@ -33,9 +33,16 @@ Namespace ESS.Bussines
             Return Items.Where(Function(s) s.ID_lop_tc = ID_lop_tc AndAlso s.Thu = Thu AndAlso s.Ca_hoc = Ca_hoc).ToList
         End Function
 
-        ' The sessions given as rows (idx_sk = their index).
+        ' The sessions given as rows (idx_sk = their index), for the placement-by-hand list: Identity = the index, captions
+        ' "header;width" as its FormatFlexGrid reads them (only the class, periods, lecturer and room shown).
         Public Function Mapping(sessions As IEnumerable(Of ESSSu_kien)) As DataTable
-            Return Mapping(sessions.Select(Function(s) Items.IndexOf(s)).Where(Function(i) i >= 0))
+            Dim dt As DataTable = Mapping(sessions.Select(Function(s) Items.IndexOf(s)).Where(Function(i) i >= 0))
+            dt.Columns.Add("Identity", GetType(Integer), "idx_sk")
+            Dim shown As New Dictionary(Of String, String) From {{"Ten_lop_hp", "Lớp tín chỉ;90"}, {"So_tiet", "Số tiết;45"}, {"Ho_ten", "Giảng viên;120"}, {"So_phong", "Phòng;60"}}
+            For Each c As DataColumn In dt.Columns
+                c.Caption = If(shown.ContainsKey(c.ColumnName), shown(c.ColumnName), ";0")
+            Next
+            Return dt
         End Function
 
         Public Function Mapping(idx As IEnumerable(Of Integer)) As DataTable
@@ -477,8 +484,41 @@ Namespace ESS.Bussines
             Return Tkb(MonFilter(filter), "ID_lop_tc", "Ten_lop_tc", "Ten_mon", "Ky_hieu")
         End Function
 
+        ' The period's classes as the placement-by-hand grid lays them out (its FormatFlexGrid reads each caption as "header;width",
+        ' an empty header hides the column): 22 columns of the class, then a slot "<day from 2>_<shift from 1>_<period from 1>" for
+        ' the periods 1-10 of Thứ 2 .. CN (shift 1 = periods 1-5), naming the room (or "x") where a session of the class sits.
         Public Function Baocao_Xep_TKB_Lop(Optional filter As Object = Nothing) As DataTable
-            Return Sessions(MonFilter(filter))
+            Dim dt As New DataTable
+            For Each c In {"ID_lop_tc;", "ID_mon_tc;", "ID_khoa_quan_ly;", "Nhom_nganh;", "ID_lop_lt;", "ID_lops;", "STT_lop;", "So_sv_min;", "So_sv_max;", "ID_phong;", "ID_cb;", "Ky_dang_ky;", "idx_lop;",
+                           "Ky_hieu;Mã học phần;70", "Ten_mon;Tên học phần;150", "Ten_lop_tc;Lớp tín chỉ;90", "So_hoc_trinh;Số tín chỉ;40", "So_tiet_tuan;Số tiết/tuần;45", "Si_so;Sĩ số;40",
+                           "Giao_vien;Giảng viên;110", "Phong_hoc;Phòng học;60", "Thoi_gian;Thời gian;90"}
+                Dim f = c.Split(";"c)
+                dt.Columns.Add(New DataColumn(f(0), If(f(0).StartsWith("ID_") AndAlso f(0) <> "ID_lops" AndAlso f(0) <> "ID_cb" OrElse f(0) = "Ky_dang_ky" OrElse f(0) = "idx_lop", GetType(Integer), GetType(String))) With {.Caption = If(f.Length > 2, f(1) & ";" & f(2), ";0")})
+            Next
+            For d As Integer = 0 To 6
+                For p As Integer = 0 To 9
+                    dt.Columns.Add(New DataColumn((d + 2) & "_" & (p \ 5 + 1) & "_" & (p + 1), GetType(String)) With {.Caption = If(d = 6, "CN", "Thứ " & (d + 2)) & "_" & If(p < 5, "Sáng", "Chiều") & "_" & (p + 1) & ";22"})
+                Next
+            Next
+            For Each g In Sessions(MonFilter(filter)).Rows.Cast(Of DataRow).GroupBy(Function(e) N(e("ID_lop_tc")))
+                Dim r As DataRow = dt.NewRow, c As DataRow = g.First()
+                For Each f In {"ID_lop_tc", "ID_mon_tc", "Nhom_nganh", "ID_lop_lt", "ID_lops", "STT_lop", "So_sv_min", "So_sv_max", "Ky_hieu", "Ten_mon", "Ten_lop_tc", "So_hoc_trinh", "So_tiet_tuan", "Si_so"}
+                    r(f) = c(f)
+                Next
+                r("ID_khoa_quan_ly") = N(c("ID_khoa_quan_ly")) : r("Ky_dang_ky") = Ky_dang_ky : r("idx_lop") = g.Key
+                Dim placed = g.Where(Function(e) N(e("Thu"), -1) >= 0 AndAlso N(e("Tiet"), -1) >= 0).ToList
+                r("Giao_vien") = String.Join(", ", g.Select(Function(e) Str(e("Ho_ten"))).Where(Function(e) e <> "").Distinct)
+                r("Phong_hoc") = String.Join(", ", placed.Select(Function(e) Str(e("So_phong"))).Where(Function(e) e <> "").Distinct)
+                r("Thoi_gian") = String.Join(", ", placed.Select(Function(e) If(N(e("Thu")) = 6, "CN", "Thứ " & (N(e("Thu")) + 2)) & "(T" & (N(e("Tiet")) + 1) & "-" & (N(e("Tiet")) + N(e("So_tiet"))) & ")"))
+                For Each e In placed
+                    For p As Integer = N(e("Tiet")) To Math.Min(N(e("Tiet")) + Math.Max(N(e("So_tiet")), 1) - 1, 9)
+                        Dim col As String = (N(e("Thu")) + 2) & "_" & (p \ 5 + 1) & "_" & (p + 1)
+                        If dt.Columns.Contains(col) Then r(col) = If(Str(e("So_phong")) <> "", Str(e("So_phong")), "x")
+                    Next
+                Next
+                dt.Rows.Add(r)
+            Next
+            Return dt
         End Function
 
         Public Function Baocao_TKB_phong() As DataTable
