@@ -438,6 +438,9 @@ Public Class frmLapKeHoachNamList_New
 #End Region
     Private Sub cmdCoppy_KeHoach_Lop_Click(sender As Object, e As EventArgs) Handles cmdCoppy_KeHoach_Lop.Click
         Try
+            Dim frm As New frmKeHoachNam_SaoChepTheoLop
+            frm.ShowDialog(grvDanhSach.GetFocusedDataRow("ID_lop"), mNam_hoc)
+            HienThiKeHoach()
         Catch ex As Exception
 
         End Try
