@@ -30,6 +30,20 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         End Try
     End Sub
 
+    Private Sub cmdAdd_LopLyThuyet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd_LopLyThuyet.Click
+        Try
+            ' A theory class is added to the focused course (ID_lop_lt 0), with the first theory class's figures offered.
+            If Not grvHocPhanTC.GetFocusedDataRow Is Nothing Then
+                Dim myView_LT As DataView = grvLopTinChiLT_List.DataSource
+                Dim frm As New lorlaVia_LopHocPhanTinChi_ThemLop()
+                frm.ShowDialog(0, Me.clsMonTC, grvHocPhanTC.GetFocusedDataRow.Item("ID_mon_tc"), myView_LT.Table, 0, False)
+                HienThi_ESSData_MonTinChi()
+            End If
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo")
+        End Try
+    End Sub
+
     Private Sub Add_Lop_TH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Add_Lop_TH.Click
         Try
             Dim myView As DataView = grvHocPhanTC.DataSource
@@ -67,11 +81,12 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         End Try
 
     End Sub
-    Private Sub Add_CapTiet_TH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Add_CapTiet_TH.Click
+    Private Sub Add_CapTiet_TH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Add_CapTiet_TH.Click, Add_CapTiet_LT.Click
         Try
             Dim myView As DataView = grvHocPhanTC.DataSource
             If Not grvHocPhanTC.GetFocusedDataRow Is Nothing Then
-                Dim myView_TH As DataView = grvLopTinChiTH_List.DataSource
+                ' The theory list's item adds the pairs of periods to its ticked theory classes.
+                Dim myView_TH As DataView = If(sender Is Add_CapTiet_LT, grvLopTinChiLT_List, grvLopTinChiTH_List).DataSource
                 Dim mSo_cap_tiet As Integer = 0
                 Dim frm As New lorlaVia_LopHocPhan_SoCapTiet
                 frm.ShowDialog()
@@ -319,7 +334,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         End Try
     End Sub
 
-    Private Sub cmdTaoMoi_LopTinChi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTaoMoi_LopTinChi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Them_HocPhan.Click
         Try
             ' A registration term must be chosen first. Zero or less means none is selected.
             If Me.mKy_dang_ky > 0 Then

@@ -237,6 +237,16 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         End If
     End Sub
 
+    ''' <summary>
+    ''' Opens the registration scope of the focused course's theory classes (the classes listed below it).
+    ''' </summary>
+    Private Sub cmdPhamVi_Click(sender As Object, e As EventArgs) Handles cmdPhamVi.Click
+        If grvHocPhanTC.GetFocusedDataRow IsNot Nothing Then
+            Dim frm As New lorlaVia_PhanPhamViDangKyLop(grvHocPhanTC.GetFocusedDataRow("ID_mon_tc"), grvLopTinChiLT_List.DataSource)
+            frm.ShowDialog()
+        End If
+    End Sub
+
     Private Sub XemTheoPhòngHọcToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles XemTheoPhòngHọcToolStripMenuItem.Click
         If mKy_dang_ky > 0 Then
             ' The room view gets the plan and the term id. The lecturer view below gets only the

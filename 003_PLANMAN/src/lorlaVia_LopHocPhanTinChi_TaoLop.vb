@@ -497,6 +497,8 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                 Next
 
                 Thongbao("Đã tạo lớp thành công ")
+                ' The credit-class plan (302) reloads its period when Tag is "1".
+                Me.Tag = "1"
 
             Else
                 Thongbao("Tên lớp này đã được đặt cho học kỳ này rồi, hãy đặt tên khác")

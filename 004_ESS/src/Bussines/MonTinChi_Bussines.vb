@@ -132,16 +132,16 @@ Namespace ESS.Bussines
             Return N(S("SELECT COUNT(*) FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = @k AND ID_mon = @m AND So_tin_chi = @s", P("@k", Ky_dang_ky), P("@m", ID_mon), P("@s", So_tin_chi))) > 0
         End Function
 
-        ' True when no class of the period carries that name yet.
+        ' True when a class of the period already carries that name (the callers then refuse it).
         Public Function KiemTra_MonTinChi_Ten(Ky_dang_ky As Integer, Ten_lop_hp As String) As Boolean
             Return N(S("SELECT COUNT(*) FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = @k AND l.Ten_lop_hp = @t",
-                       P("@k", Ky_dang_ky), P("@t", If(Ten_lop_hp, "").Trim))) = 0
+                       P("@k", Ky_dang_ky), P("@t", If(Ten_lop_hp, "").Trim))) > 0
         End Function
 
         ' The same, ignoring the classes of subject ID_mon_tc.
         Public Function KiemTra_MonTinChi_TenUpdate(ID_mon_tc As Integer, Ky_dang_ky As Integer, Ten_lop_hp As String) As Boolean
             Return N(S("SELECT COUNT(*) FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = @k AND l.Ten_lop_hp = @t AND l.ID_mon_tc <> @m",
-                       P("@k", Ky_dang_ky), P("@t", If(Ten_lop_hp, "").Trim), P("@m", ID_mon_tc))) = 0
+                       P("@k", Ky_dang_ky), P("@t", If(Ten_lop_hp, "").Trim), P("@m", ID_mon_tc))) > 0
         End Function
 
         ' Subjects of the period with their name and class count.
@@ -169,7 +169,7 @@ Namespace ESS.Bussines
         ' Programme subjects to open as credit classes, filtered by knowledge block, term, compulsory/elective and programme (0 = any).
         Public Function HienThi_ESSDanhSachMonTinChi(ID_kien_thuc As Integer, Ky_thu As Integer, Bat_buoc As Boolean, Tu_chon As Boolean, ID_he As Integer, ID_khoa As Integer,
                                                      ID_nganh As Integer, ID_chuyen_nganh As Integer, Khoa_hoc As Integer) As DataTable
-            Return Q("SELECT DISTINCT ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Ky_thu, ct.Tu_chon, ct.Kien_thuc, CAST(0 AS BIT) AS Chon " &
+            Return Q("SELECT DISTINCT ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Ky_thu, ct.Tu_chon, ct.Kien_thuc, ct.He_so, CAST(0 AS BIT) AS Chon " &
                 "FROM PLAN_ChuongTrinhDaoTaoChiTiet ct JOIN PLAN_ChuongTrinhDaoTao d ON d.ID_dt = ct.ID_dt JOIN dmMonHoc dm ON dm.ID_mon = ct.ID_mon " &
                 "LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = d.ID_chuyen_nganh " &
                 "WHERE (@kt = 0 OR ct.Kien_thuc = @kt) AND (@ky = 0 OR ct.Ky_thu = @ky) AND ((@bb = 1 AND ISNULL(ct.Tu_chon,0) = 0) OR (@tc = 1 AND ct.Tu_chon = 1) OR (@bb = 0 AND @tc = 0)) " &
