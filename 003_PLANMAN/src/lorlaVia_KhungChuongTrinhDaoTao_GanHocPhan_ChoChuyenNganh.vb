@@ -147,4 +147,27 @@ Public Class lorlaVia_KhungChuongTrinhDaoTao_GanHocPhan_ChoChuyenNganh
         Catch ex As Exception
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The constraint chosen in the dialog (from the grid's subjects, the focused one preselected) is stored for
+    ''' the programme in PLAN_ChuongTrinhDaoTaoRangBuoc.
+    ''' </summary>
+    Private Sub thietLapRangBuoc_Click(sender As Object, e As EventArgs) Handles thietLapRangBuoc.Click
+        Try
+            Dim dv As DataView = grvCTDTChiTiet.DataSource
+            Dim frm As New lorlaVia_KhungChuongTrinhDaoTao_HocPhanRangBuocItem(dv.ToTable, grvCTDTChiTiet.GetFocusedDataRow("ID_mon"))
+            frm.ShowDialog()
+            If CBool(frm.Tag) Then
+                ESSConnect.Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoRangBuoc (ID_dt, ID_mon, ID_mon_rb, Loai_rang_buoc) VALUES (@ID_dt, @ID_mon, @ID_mon_rb, @Loai_rang_buoc)",
+                    New System.Data.SqlClient.SqlParameter("@ID_dt", mID_dt), New System.Data.SqlClient.SqlParameter("@ID_mon", frm.ID_mon),
+                    New System.Data.SqlClient.SqlParameter("@ID_mon_rb", frm.ID_mon_rb), New System.Data.SqlClient.SqlParameter("@Loai_rang_buoc", frm.Loai_rang_buoc))
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub ThietLap_TuChon_Click(sender As Object, e As EventArgs) Handles ThietLap_TuChon.Click
+        Dim frm As New lorlaVia_KhungChuongTrinhDaoTao_NhomTuChonChung
+        frm.ShowDialog(mID_dt)
+    End Sub
 End Class
