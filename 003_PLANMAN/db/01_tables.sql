@@ -852,11 +852,8 @@ CREATE TABLE dbo.[PLAN_CanBo_CoiThi2_DuKien] (
 )
 GO
 
-CREATE TABLE dbo.[PLAN_ChucDanh] (
-    [ID_chuc_danh] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [chuc_danh] NVARCHAR(200),
-    [Ma_chuc_danh] NVARCHAR(200)
-)
+-- Lecturers' titles as the lecturer list's print reads them: the catalogue that PLAN_GiaoVien.ID_chuc_danh refers to.
+CREATE VIEW dbo.[PLAN_ChucDanh] AS SELECT ID_chuc_danh, Chuc_danh AS chuc_danh, Ma_chuc_danh FROM dbo.[dmChucDanh]
 GO
 
 CREATE TABLE dbo.[PLAN_ChucVu] (
@@ -1135,11 +1132,8 @@ CREATE TABLE dbo.[PLAN_HocKyDangKyDuKien_TC] (
 )
 GO
 
-CREATE TABLE dbo.[PLAN_HocVi] (
-    [ID_hoc_vi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [hoc_vi] NVARCHAR(200),
-    [Ma_hoc_vi] NVARCHAR(200)
-)
+-- Lecturers' degrees as the lecturer list's print reads them: the catalogue that PLAN_GiaoVien.ID_hoc_vi refers to.
+CREATE VIEW dbo.[PLAN_HocVi] AS SELECT ID_hoc_vi, Hoc_vi AS hoc_vi, Ma_hoc_vi FROM dbo.[dmHocVi]
 GO
 
 CREATE TABLE dbo.[PLAN_KeHoach_Nganh_ThucTap] (

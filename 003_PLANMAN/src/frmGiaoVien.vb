@@ -89,7 +89,7 @@ Public Class frmGiaoVien
             .Dien_thoai = txtDien_thoai.Text.Trim, .Email = txtEmail.Text.Trim, .Ngay_sinh = If(dtpNgay_sinh.Checked, dtpNgay_sinh.Value.Date, Date.MinValue),
             .ID_gioi_tinh = Gia_tri(cmbGioi_tinh), .ID_khoa = Gia_tri(cmbKhoa), .ID_hoc_ham = Gia_tri(cmbHoc_ham), .ID_hoc_vi = Gia_tri(cmbHoc_vi),
             .ID_chuc_danh = Gia_tri(cmbChuc_danh), .ID_chuc_vu = Gia_tri(cmbChuc_vu),
-            .ID_bo_mon = If(cmbBoMon.Visible, Gia_tri(cmbBoMon), mID_bo_mon), .Active = chkActive.Checked, .Thinh_giang = chkThinh_giang.Checked}
+            .ID_bo_mon = If(Gia_tri(cmbBoMon) > 0, Gia_tri(cmbBoMon), mID_bo_mon), .Active = chkActive.Checked, .Thinh_giang = chkThinh_giang.Checked}
     End Function
 
     Private Sub btnLuu_Click(sender As Object, e As EventArgs)
