@@ -121,26 +121,41 @@ Public Class DialogJoinTests
                End Sub)
     End Sub
 
-    ' 302 theory list, "Xác định phạm vi của lớp": the subject's theory classes A and B are opened to the classes of the
-    ' level chosen in the dialog.
+    ' 302 theory list, "Xác định phạm vi của lớp": the subject's theory classes A and B are opened to the studying classes
+    ' of the level chosen in the dialog (TC-Lớp), not to those of another level; the ticked scope row's classes are then
+    ' taken off again.
     <Fact>
     Public Sub CreditPlan_OpensTheTheoryClassesToTheChosenLevel()
         Dim ng = NewId("INSERT INTO dmNganh (Ten_nganh) VALUES (N'Ngành phạm vi')")
         Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'CN phạm vi', " & ng & ")")
+        Dim he2 As Integer = 0, lop2 As Integer = 0, lop As Integer = 0, picked As Boolean = False, added As Integer() = {}
         Try
             Run302(Sub(f)
                        Dim d = TryCast(f, lorlaVia_PhanPhamViDangKyLop)
                        If d Is Nothing Then Return
                        d.EssToolBar_Full1.cmbID_he.ComboBox.SelectedValue = CInt(Connect.ExecuteScalar("SELECT ID_he FROM dmHe WHERE Ten_he = N'TC-Hệ'"))
+                       picked = d.EssToolBar_Full1.cmbID_he.ComboBox.SelectedIndex >= 0
                        d.cmdAdd.PerformClick()
+                       added = Connect.SelectTable("SELECT ID_lop_tc FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & lop & " ORDER BY ID_lop_tc").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
+                       CType(d.grvPhamViDangKy.DataSource, DataView)(0)("Chon") = True
+                       d.cmdRemove.PerformClick()
                    End Sub,
                    Sub(frm, k)
-                       Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & k("lop"))
+                       he2 = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ phạm vi khác')")
+                       lop2 = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, Tinh_chat) VALUES (N'PV-Lớp khác', " & he2 & ", 2099, " & cn & ", 0)")
+                       lop = k("lop")
+                       Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & lop)
+                       Connect.Execute("INSERT INTO STU_DanhSach (ID_lop, ID_sv, Trang_thai) VALUES (" & lop & ", N'PV-SV1', 0), (" & lop2 & ", N'PV-SV2', 0)")
                        frm.cmdPhamVi.PerformClick()
-                       Assert.Equal({k("A"), k("B")}, Connect.SelectTable("SELECT ID_lop_tc FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & k("lop") & " ORDER BY ID_lop_tc").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
-                       Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & k("lop"))
+                       Assert.True(picked)
+                       Assert.Equal({k("A"), k("B")}, added)
+                       Assert.Equal(0, Count("PLAN_PhamViDangKyLop_TC WHERE ID_lop IN (" & lop & ", " & lop2 & ")"))
+                       Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop IN (" & k("lop") & ", " & lop2 & ")")
                    End Sub)
         Finally
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv IN (N'PV-SV1', N'PV-SV2')")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & lop2)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & he2)
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
             Connect.Execute("DELETE FROM dmNganh WHERE ID_nganh = " & ng)
         End Try

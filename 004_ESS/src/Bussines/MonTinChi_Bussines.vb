@@ -327,7 +327,7 @@ Namespace ESS.Bussines
 
         ' Programme scope of a subject (PLAN_PhamViDangKy_TC) with names.
         Public Function HienThi_PhamViDangKyTheoMonTinChi(ID_mon_tc As Integer) As DataTable
-            Return Q("SELECT p.ID_mon_tc, p.ID_he, h.Ten_he, p.ID_khoa, k.Ten_khoa, p.ID_nganh, p.ID_chuyen_nganh, cn.Chuyen_nganh, p.Khoa_hoc FROM PLAN_PhamViDangKy_TC p " &
+            Return Q("SELECT CAST(0 AS BIT) AS Chon, p.ID_mon_tc, p.ID_he, h.Ten_he, p.ID_khoa, k.Ten_khoa, p.ID_nganh, p.ID_chuyen_nganh, cn.Chuyen_nganh, p.Khoa_hoc FROM PLAN_PhamViDangKy_TC p " &
                      "LEFT JOIN dmHe h ON h.ID_he = p.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = p.ID_khoa LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = p.ID_chuyen_nganh WHERE p.ID_mon_tc = @m", P("@m", ID_mon_tc))
         End Function
 
