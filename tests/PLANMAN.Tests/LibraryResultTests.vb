@@ -129,6 +129,33 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
+    ' ---- 302 lorlaVia_LopHocPhanTinChi_DanhSach: a catalogue class without level or speciality does not stop the screen; the
+    ' period's subjects are listed.
+    <Fact>
+    Public Sub LopHocPhanTinChi_ListsThePeriodsSubjects_WithAClassWithoutLevelOrSpeciality()
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Tinh_chat, Ra_truong) VALUES (N'LR-KHONG-HE', 2097, 0, 0)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2097-2098', 1, '2097-09-01', '2097-12-31')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LR-302', N'Môn LR không hệ')")
+        Dim idMonTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & ky & ", " & idMon & ", 3, N'LR-302')")
+        Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & idMonTc & ", 0, 2097, 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_LopHocPhanTinChi_DanhSach(), answer As New Dialogs("Chọn")
+                frm.Show()
+                frm.Open_KeHoachKy.PerformClick()
+                Assert.Equal({"Chọn đợt đăng ký: "}, answer.Seen)
+                Assert.Equal(1, frm.grvHocPhanTC.RowCount)
+                Assert.Equal("Môn LR không hệ", frm.grvHocPhanTC.GetRowCellValue(0, "Ten_mon"))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & idMonTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & idMonTc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+        End Try
+    End Sub
+
     ' ---- 106 frmSaoChepAllNamCuSangNamMoi, then 102 frmKeHoachMonChiTietList_New: a copied week shows its periods.
     <Fact>
     Public Sub SaoChepNamCuSangNamMoi_CopiedWeekShowsItsPeriodsInTheSubjectPlan()

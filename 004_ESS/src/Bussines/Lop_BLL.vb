@@ -87,7 +87,7 @@ Namespace ESS.Bussines
         End Function
 
         Public Function He_dao_tao() As DataTable
-            Return Sel("DISTINCT l.ID_he, h.Ten_he", , "h.Ten_he")
+            Return Sel("DISTINCT l.ID_he, h.Ten_he", " AND l.ID_he IS NOT NULL", "h.Ten_he")
         End Function
 
         Public Function Khoa() As DataTable
