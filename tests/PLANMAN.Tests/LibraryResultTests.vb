@@ -15,6 +15,10 @@ Public Class LibraryResultTests
         Return GetType(TimetableClashTests).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
     End Function
 
+    Private Shared Function Opening(name As String, ParamArray args As Object()) As Object
+        Return GetType(ClassOpeningTests).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
+    End Function
+
     ' ---- 603 frmImportMonHoc: a new subject keeps its second exam form and its study-guide periods.
     <Fact>
     Public Sub ImportMonHoc_StoresANewSubjectsSecondExamFormAndStudyGuide()
@@ -153,6 +157,40 @@ Public Class LibraryResultTests
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+        End Try
+    End Sub
+
+    ' ---- 301 frmMoLopVaPhanPhong, "Tạo lớp phi chính quy" (lorlaVia_ThemLopTinChiVALLALIN), import of a timetable sheet: the
+    ' sheet's class is stored as the lecture class the import makes.
+    <Fact>
+    Public Sub ThemLopTinChiVALLALIN_ImportedClassIsStoredAsALectureClass()
+        Dim d = CType(Opening("Make"), Integer()())
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh, Ly_thuyet, Thuc_hanh) VALUES (N'LR-NHAP', N'Môn LR nhập', 2, 30, 0)")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "lr_tkb_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using pkg As New ExcelPackage(New IO.FileInfo(file))
+            pkg.Workbook.Worksheets.Add("TKB").Cells("A1").LoadFromArrays({
+                New Object() {"NgayDau", "TuanDau", "MaHP", "MalopHP", "NhomTKB", "TenLopHP", "TuanHoc", "TKB", "Ten_lops", "Khoa", "KhoaHoc", "SL", "MaGV"},
+                New Object() {"2031-09-03", 1, "LR-NHAP", "LR-NHAP", "1", "LR-NHAP 1", "", "", "", "", "", 40, ""}})
+            pkg.Save()
+        End Using
+        Try
+            Dim sheet = GetType(TermAndImportTests).GetMethod("Import", BindingFlags.NonPublic Or BindingFlags.Static)
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim dlg = TryCast(f, lorlaVia_ThemLopTinChiVALLALIN)
+                                                              If dlg Is Nothing Then Return CBool(sheet.Invoke(Nothing, {f, file}))
+                                                              dlg.btnImportTkbBELTAREX.PerformClick()
+                                                              Return False
+                                                          End Function),
+                  frm = CType(Opening("Open", d, False), frmMoLopVaPhanPhong)
+                frm.btnTaoLopTinChiPhiChinhQuy.PerformClick()
+                Assert.Contains(answer.Seen, Function(x) x.Contains("Thành công"))
+            End Using
+            Dim stored = Connect.SelectTable("SELECT l.isThuc_hanh FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp = N'LR-NHAP 1'")
+            Assert.Equal({"False"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r(0))))
+        Finally
+            Opening("Drop", New Object() {d})
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            IO.File.Delete(file)
         End Try
     End Sub
 

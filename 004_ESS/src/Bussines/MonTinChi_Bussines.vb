@@ -213,9 +213,8 @@ Namespace ESS.Bussines
             Return o.ID_lop_tc
         End Function
 
-        ' A practice group: a class linked to its lecture class (ID_lop_lt).
+        ' Adds the class as its caller hands it: the imports and copies add lecture classes through it too (isThuc_hanh False).
         Public Function ThemMoi_ESSLopTinChiThucHanh(o As ESSLopTinChi) As Integer
-            o.isThuc_hanh = True
             Return ThemMoi_ESSLopTinChi(o)
         End Function
 
