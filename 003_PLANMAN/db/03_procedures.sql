@@ -59,7 +59,7 @@ GO
 CREATE PROCEDURE dbo.PLAN_KeHoachMonChiTiet_LoadByBoMon @Hoc_ky INT, @Nam_hoc NVARCHAR(20), @ID_bm INT = 0
 AS
 BEGIN
-    SELECT a.*, a.So_tiet AS Tong_tiet, t.Tuan_thu, b.ID_lop, b.ID_mon
+    SELECT a.*, ISNULL(a.So_tiet, ISNULL(a.So_tiet_ly_thuyet, 0) + ISNULL(a.So_tiet_thuc_hanh, 0)) AS Tong_tiet, t.Tuan_thu, b.ID_lop, b.ID_mon
     FROM dbo.PLAN_KehoachMonChiTiet a
     JOIN dbo.PLAN_KeHoachMon b ON b.ID_kh_mon = a.ID_kh_mon
     JOIN dbo.dmMonHoc m ON m.ID_mon = b.ID_mon

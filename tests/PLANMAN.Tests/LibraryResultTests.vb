@@ -194,16 +194,19 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
-    ' ---- 106 frmSaoChepAllNamCuSangNamMoi, then 102 frmKeHoachMonChiTietList_New: a copied week shows its periods.
+    ' ---- 106 frmSaoChepAllNamCuSangNamMoi, then 102 frmKeHoachMonChiTietList_New: a copied week shows its periods, in the grid
+    ' and in the department's progress print.
     <Fact>
-    Public Sub SaoChepNamCuSangNamMoi_CopiedWeekShowsItsPeriodsInTheSubjectPlan()
+    Public Sub SaoChepNamCuSangNamMoi_CopiedWeekShowsItsPeriodsInTheSubjectPlanAndItsPrint()
         Dim y = Date.Today.Year - 3
         Dim nams = {y & "-" & (y + 1), (y + 1) & "-" & (y + 2)}
         Dim plans = nams.Select(Function(n) PlanTests.NewTermPlan(n)).ToArray()
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ LR')")
         Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN LR')")
         Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (" & idHe & ")")
-        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LR-SN', N'Môn LR sao chép')")
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn LR sao chép')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'LR-SN', N'Môn LR sao chép', " & idBm & ")")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan) VALUES (1, N'" & nams(1) & "', 1, 1, 2)")
         Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 3)")
         Dim lops = {0, 1}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_dt, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'LR-LOP" & i & "', " & idHe & ", " & idCn & ", " & idDt & ", " & (60 + i) & ", N'" & (y + i) & "-" & (y + i + 4) & "', 0)")).ToArray()
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & lops(0) & ", " & idMon & ", 1, N'" & nams(0) & "', 30, 15, 3)")
@@ -226,6 +229,16 @@ Public Class LibraryResultTests
                 Dim view = frm.grvDanhSach
                 Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "LR-LOP1")
                 Assert.Equal("6", view.GetRowCellValue(h, "T." & plans(1)(2)).ToString)
+                Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                           Dim bm = TryCast(d, lorlaVia_LuaChonBoMon)
+                                                           If bm Is Nothing Then Return
+                                                           CType(bm.grvDanhSach.DataSource, DataView).Cast(Of DataRowView).Single(Function(r) CInt(r("ID_bm")) = idBm)("Chon") = True
+                                                           bm.btnLuu.PerformClick()
+                                                       End Sub)
+                    frm.luDot.EditValue = ky
+                    frm.barKeHoachGiangDayBoMon.PerformClick()
+                End Using
+                Assert.Contains("6", PlanTests.PreviewTexts())
             End Using
         Finally
             Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon & ")")
@@ -234,6 +247,8 @@ Public Class LibraryResultTests
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
             For Each n In nams

@@ -248,7 +248,7 @@ Namespace ESS.Bussines
             Dim weeks = WeeksBetween(Math.Min(t1, t2), Math.Max(t1, t2))
             If weeks.Count = 0 Then weeks = WeeksBetween(t2, t1)
             Dim ps As New List(Of SqlParameter) From {P("@lop1", lop1), P("@lop2", lop2), P("@Hoc_ky", mHoc_ky), P("@Nam_hoc", mNam_hoc), P("@ID_mon", ID_mon)}
-            Dim src As DataTable = Q("SELECT b.ID_kh_mon AS ID_dich, c.ID_kh_tuan, c.So_tiet FROM PLAN_KeHoachMon a JOIN PLAN_KeHoachMon b ON b.ID_mon = a.ID_mon AND b.Hoc_ky = a.Hoc_ky AND b.Nam_hoc = a.Nam_hoc " &
+            Dim src As DataTable = Q("SELECT b.ID_kh_mon AS ID_dich, c.ID_kh_tuan, ISNULL(c.So_tiet, ISNULL(c.So_tiet_ly_thuyet, 0) + ISNULL(c.So_tiet_thuc_hanh, 0)) AS So_tiet FROM PLAN_KeHoachMon a JOIN PLAN_KeHoachMon b ON b.ID_mon = a.ID_mon AND b.Hoc_ky = a.Hoc_ky AND b.Nam_hoc = a.Nam_hoc " &
                 "JOIN PLAN_KehoachMonChiTiet c ON c.ID_kh_mon = a.ID_kh_mon WHERE a.ID_lop = @lop1 AND b.ID_lop = @lop2 AND (@ID_mon = 0 OR a.ID_mon = @ID_mon) " &
                 "AND (@Hoc_ky = 0 OR a.Hoc_ky = @Hoc_ky) AND (@Nam_hoc = '' OR a.Nam_hoc = @Nam_hoc)", ps.ToArray)
             For Each r As DataRow In src.Rows
@@ -312,7 +312,7 @@ Namespace ESS.Bussines
                                                          ID_he As Integer, Khoa_hoc As Integer) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@Hoc_ky", Hoc_ky), P("@Nam_hoc", If(Nam_hoc, ""))}
             Dim sql As String = "SELECT km.ID_kh_mon, km.ID_lop, l.Ten_lop, km.ID_mon, m.Ky_hieu, m.Ten_mon, km.Ly_thuyet, km.Thuc_hanh, l.ID_he, l.Khoa_hoc, " &
-                "c.ID_kh_tuan, w.Tuan_thu, w.Tu_ngay, w.Den_ngay, c.So_tiet, c.Ghi_chu, c.Phan_doan FROM PLAN_KeHoachMon km JOIN STU_Lop l ON l.ID_lop = km.ID_lop " &
+                "c.ID_kh_tuan, w.Tuan_thu, w.Tu_ngay, w.Den_ngay, ISNULL(c.So_tiet, ISNULL(c.So_tiet_ly_thuyet, 0) + ISNULL(c.So_tiet_thuc_hanh, 0)) AS So_tiet, c.Ghi_chu, c.Phan_doan FROM PLAN_KeHoachMon km JOIN STU_Lop l ON l.ID_lop = km.ID_lop " &
                 "JOIN dmMonHoc m ON m.ID_mon = km.ID_mon JOIN PLAN_KehoachMonChiTiet c ON c.ID_kh_mon = km.ID_kh_mon JOIN PLAN_KeHoachTuan w ON w.ID_kh_tuan = c.ID_kh_tuan " &
                 "WHERE km.Hoc_ky = @Hoc_ky AND km.Nam_hoc = @Nam_hoc AND w.ID_kh IN (" & InList("kh", ID_khs, ps) & ")"
             If Tu_tuan > 0 Then sql &= " AND w.Tuan_thu >= " & Tu_tuan
@@ -364,7 +364,7 @@ Namespace ESS.Bussines
         ' Periods done before week ID_kh_tuan by the subjects of a department: "Class - Subject - done/total" lines.
         Public Function Get_SoTiet_BoMon(Hoc_ky As Integer, Nam_hoc As String, ID_kh_tuan As Integer, ID_bm As Integer) As String
             Dim dt As DataTable = Q("SELECT l.Ten_lop, m.Ten_mon, ISNULL(km.Ly_thuyet,0) + ISNULL(km.Thuc_hanh,0) AS Tong, " &
-                "(SELECT ISNULL(SUM(c.So_tiet),0) FROM PLAN_KehoachMonChiTiet c JOIN PLAN_KeHoachTuan w ON w.ID_kh_tuan = c.ID_kh_tuan JOIN PLAN_KeHoachTuan t ON t.ID_kh_tuan = @tuan " &
+                "(SELECT ISNULL(SUM(ISNULL(c.So_tiet, ISNULL(c.So_tiet_ly_thuyet, 0) + ISNULL(c.So_tiet_thuc_hanh, 0))),0) FROM PLAN_KehoachMonChiTiet c JOIN PLAN_KeHoachTuan w ON w.ID_kh_tuan = c.ID_kh_tuan JOIN PLAN_KeHoachTuan t ON t.ID_kh_tuan = @tuan " &
                 "WHERE c.ID_kh_mon = km.ID_kh_mon AND w.ID_kh = t.ID_kh AND w.Tuan_thu < t.Tuan_thu) AS Da_hoc " &
                 "FROM PLAN_KeHoachMon km JOIN STU_Lop l ON l.ID_lop = km.ID_lop JOIN dmMonHoc m ON m.ID_mon = km.ID_mon " &
                 "WHERE km.Hoc_ky = @Hoc_ky AND km.Nam_hoc = @Nam_hoc AND m.ID_bm = @ID_bm ORDER BY l.Ten_lop, m.Ten_mon",
