@@ -429,7 +429,7 @@ WHERE a.ID_xep_tkb = " & luDot.EditValue & vbCrLf &
                     Dim client = New System.Net.Http.HttpClient()
 
                     DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(lorlaVia_Main, GetType(waitForm), False, False, False)
-                    Await client.GetAsync("http://203.0.113.10:82/api/1.0/schedule/" & frm.Tag)
+                    Await client.GetAsync(System.Configuration.ConfigurationManager.AppSettings("SchedulingPeriodApi") & frm.Tag)
 
                     Connect.Execute("DECLARE @ID_xep_tkb INT = ISNULL((SELECT MAX(ID_xep_tkb) ID_xep_tkb FROM ML_XepTKB_Lan),0) 
                                                 UPDATE ML_XepTKB_Lan SET ID_cb_tao = N'" & Replace(gobjUser.UserID, "'", "''") & "' WHERE ID_cb_tao IS NULL AND ID_xep_tkb = @ID_xep_tkb")
