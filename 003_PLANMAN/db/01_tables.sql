@@ -1068,7 +1068,7 @@ CREATE TABLE dbo.[PLAN_GiaoVien] (
     [Ngay_sinh] DATETIME,
     [SDT] NVARCHAR(200),
     [Thinh_giang] BIT DEFAULT 0,
-    [UserGroup] INT,
+    [UserGroup] INT DEFAULT 2,
     [Email] NVARCHAR(200)
 )
 GO

@@ -34,7 +34,7 @@ VALUES (N'00000000-0000-0000-0000-000000000001', N'admin', N'8c6976e5b5410415bde
 GO
 
 -- The administrator is also a staff member: the code joins users to PLAN_GiaoVien on ID_cb = UserID.
-INSERT INTO dbo.PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'00000000-0000-0000-0000-000000000001', N'admin', N'Quản trị hệ thống', 1)
+INSERT INTO dbo.PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active, UserGroup) VALUES (N'00000000-0000-0000-0000-000000000001', N'admin', N'Quản trị hệ thống', 1, 0)
 GO
 
 INSERT INTO dbo.SYS_NguoiDungVaiTro (UserID, ID_vai_tro)

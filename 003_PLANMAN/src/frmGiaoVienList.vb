@@ -168,7 +168,7 @@ Public Class frmGiaoVienList
     Private Sub btnCapNhatTrangThai_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCapNhatTrangThai.ItemClick
         Try
             Dim bll = New ESS.Bussines.DanhMuc_Bussines
-            Dim dtv As DataView = grvDanhSachMon.DataSource
+            Dim dtv As DataView = grvDanhSachGiaoVien.DataSource
             Dim strsql = ""
             For i As Integer = 0 To dtv.Count - 1
                 strsql = "UPDATE PLAN_GiaoVien SET UserGroup=" & dtv(i)("UserGroup") & " WHERE ID_cb='" & Replace(dtv(i)("ID_cb").ToString, "'", "''") & "'"

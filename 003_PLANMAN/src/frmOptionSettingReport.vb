@@ -27,6 +27,7 @@ Public Class frmOptionSettingReport
         nrHighDetail.Value = gOptionSettingReport.HighDetail
         luFontDetail.EditValue = gOptionSettingReport.FontDetail
         nrFontSizeDetail.Value = gOptionSettingReport.FontSizeDetail
+        tgLandscape.EditValue = gOptionSettingReport.Landscape
 
         ' These are called directly so the editors' enabled state follows the loaded switches even
         ' when loading did not change them.

@@ -169,7 +169,7 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
                 ' Empty database values turn into an empty string, which is not numeric, so 0 is
                 ' sent instead.
                 su_kien.ID_phong = CInt(IIf(IsNumeric(dr("ID_phong").ToString), dr("ID_phong").ToString, 0))
-                su_kien.ID_cb = CStr(IIf(IsNumeric(dr("ID_cb").ToString), dr("ID_cb").ToString, 0))
+                su_kien.ID_cb = CStr(IIf(dr("ID_cb").ToString <> "", dr("ID_cb").ToString, 0))
                 su_kien.Thu = -1
                 su_kien.Tiet = -1
                 su_kien.Tu_ngay = dr("Tu_ngay")

@@ -1,0 +1,193 @@
+Imports System.Reflection
+Imports Xunit
+Imports ESSConnect
+Imports PLANMAN
+
+' Slips in the program's own handlers (issue 29): lecturer ids are GUID text, the staff list's status update, the report
+' layout's landscape switch, and the period scheduling through the scheduling service.
+<Collection("Program")>
+Public Class SlipTests
+    Private Shared Function Id(sql As String) As Integer
+        Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
+    End Function
+
+    Private Shared Function Clash(name As String, ParamArray args As Object()) As Object
+        Return GetType(TimetableClashTests).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
+    End Function
+
+    ' Menu 302 on TimetableClashTests' period: lecture class B's session has a lecturer; its Max is edited in the grid
+    ' (the session is stored again with its lecturer), then the classes are updated.
+    <Fact>
+    Public Sub LopHocPhanTinChi_EditingAClassWhoseSessionHasALecturer_KeepsHimAndUpdatesTheClass()
+        Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
+        Dim gv = Guid.NewGuid().ToString()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'SL-GV1', N'Giảng viên lớp B', 1)")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & gv & "' WHERE ID = " & k("skB"))
+        Try
+            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach), answer As New Dialogs("OK")
+                Dim v = frm.grvLopTinChiLT_List
+                Assert.Equal(CObj(gv), v.GetRowCellValue(1, "ID_cb"))
+                v.FocusedRowHandle = 1
+                v.SelectRow(1)
+                v.SetRowCellValue(1, frm.colSo_sv_max, 45)
+                frm.cmdCapNhat_LopTinCHi.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Cập nhật thành công"))
+            End Using
+            Assert.Equal(45, CInt(Connect.ExecuteScalar("SELECT So_sv_max FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("B"))))
+            Assert.Equal(CObj(gv), Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skB")))
+        Finally
+            Clash("Remove", k)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+        End Try
+    End Sub
+
+    ' Menu 227: "Cập nhật" of a session keeps its lecturer.
+    <Fact>
+    Public Sub LopVaLichBoSungKienThuc_UpdatingASession_KeepsItsLecturer()
+        Dim year As Integer = Date.Today.Year + 3
+        Dim idKh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
+        Dim ky = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & year & "-" & (year + 1) & "', 1, '2030-07-01', '2030-07-21', 1, 3)")
+        Dim idMon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M1', N'Môn bổ sung có giảng viên')")
+        Dim monTc = Id("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & idMon & ", " & ky & ", 2)")
+        Dim lopTc = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'SL-M1-01', 0)")
+        Dim gv = Guid.NewGuid().ToString()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'SL-GV2', N'Giảng viên bổ sung')")
+        Dim sk = Id("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay, Ca_hoc, ID_cb) VALUES (" & lopTc & ", -1, -1, 5, 1, 3, '2030-07-01', '2030-07-21', 0, N'" & gv & "')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_QuanLyLopVaLichMonBoSungKienThuc(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = year - 1
+                frm.cmbNamHoc.SelectedValue = year
+                frm.luDot.EditValue = ky
+                frm.grvDanhSachLop.FocusedRowHandle = 0
+                frm.grvDanhSachLop.SelectRow(0)
+                frm.grvDanhSachSuKien.FocusedRowHandle = 0
+                CatalogueScreenTests.PressCell(frm.grvDanhSachSuKien, frm.GridColumn17)
+                Assert.Equal(CObj("Giảng viên bổ sung"), frm.grvDanhSachSuKien.GetRowCellValue(0, "Ho_ten"))
+                Assert.Empty(answer.Seen)
+            End Using
+            Assert.Equal(CObj(gv), Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID = " & sk))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
+    ' Menu 609: "Cập nhật trạng thái cán bộ" writes the groups the lecturer list shows (a leader, changed to a lecturer
+    ' elsewhere after the list was read, is a leader again).
+    <Fact>
+    Public Sub GiaoVienList_StatusUpdate_WritesTheListsGroups()
+        Dim gv = Guid.NewGuid().ToString()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active, UserGroup) VALUES (N'" & gv & "', N'SL-GV3', N'Trưởng đơn vị', 1, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmGiaoVienList(), answer As New Dialogs()
+                frm.Show()
+                Dim view = frm.grvDanhSachGiaoVien
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ma_cb")) = "SL-GV3")
+                Assert.True(CBool(view.GetRowCellValue(h, "UserGroup_LanhDao")))
+                Connect.Execute("UPDATE PLAN_GiaoVien SET UserGroup = 2 WHERE ID_cb = N'" & gv & "'")
+                frm.btnCapNhatTrangThai.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Cập nhật thành công!"))
+            End Using
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT UserGroup FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+        End Try
+    End Sub
+
+    ' Menu 702: the dialog opens on the stored landscape switch, which Duyệt keeps.
+    <Fact>
+    Public Sub OptionSettingReport_ReopenedShowsAndKeepsLandscape()
+        Try
+            mdlCommon.gOptionSettingReport.Landscape = True
+            Dim shown As Object = Nothing
+            Using frm As New frmOptionSettingReport(),
+                  answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      shown = frm.tgLandscape.EditValue
+                                                                      frm.btnDuyet.PerformClick()
+                                                                  End Sub)
+                frm.ShowDialog()
+            End Using
+            Assert.Equal(CObj(True), shown)
+            Assert.True(mdlCommon.gOptionSettingReport.Landscape)
+        Finally
+            mdlCommon.gOptionSettingReport = New OptionSettingReport()
+        End Try
+    End Sub
+
+    ' The scheduling screen of a period's runs (menu 230, tab "Xếp lịch") at school BELTAREX: "Xếp tự động qua API" asks
+    ' the scheduling service (setting SchedulingPeriodApi) to schedule the chosen period; the new run, the user's, holds
+    ' the period's sessions placed: class L1's two on Monday morning and afternoon, L2's (in L1's room) on Monday afternoon.
+    <Fact>
+    Public Sub XepTkbTheoDotXep_XepTuDongApi_SchedulesThePeriodsClassesThroughTheService()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim ky = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & year & "-" & (year + 1) & "', 1, '" & year & "-09-01', '" & year & "-12-31')")
+        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-API', N'Môn xếp qua API')")
+        Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & ky & ", " & mon & ", 3, N'SL-API')")
+        Dim phong = Id("INSERT INTO dmPhongHoc (So_phong) VALUES (N'SL-P1')")
+        Dim l1 = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, So_tiet_tuan) VALUES (" & montc & ", N'SL-L1', 1, 0, 10)")
+        Dim l2 = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, So_tiet_tuan) VALUES (" & montc & ", N'SL-L2', 2, 0, 5)")
+        Dim su = Function(lop As Integer, p As String) Id("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, ID_phong, Tu_ngay, Den_ngay) VALUES (" & lop & ", -1, -1, 5, " & p & ", '" & year & "-09-01', '" & year & "-12-31')")
+        Dim sk = {su(l1, phong.ToString()), su(l1, "NULL"), su(l2, phong.ToString())}
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim url = "http://127.0.0.1:" & CType(l.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        l.Stop()
+        Dim server As New SchedulingStandIn.SchedulingServer(url, Configuration.ConfigurationManager.ConnectionStrings("ESSConnect").ConnectionString)
+        server.Start()
+        ' The setting is changed in the configuration that Mono read at the start (AppSettings is made afresh from it on each read).
+        Dim system = GetType(Configuration.ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim config = CType(system.GetType().GetField("cfg", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(system), Configuration.Configuration)
+        Dim setting = config.AppSettings.Settings("SchedulingPeriodApi"), before = setting.Value, school = mdlCommon.gMa_truong
+        Try
+            Assert.True(Program.SignIn("admin"))
+            setting.Value = url & "api/1.0/schedule/"
+            mdlCommon.gMa_truong = "BELTAREX"
+            Using frm As New lorlaVia_XepTkbTheoDotXep()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = year
+                CatalogueScreenTests.Through(Of frmChon_KyDangKy)(Sub() frm.btnXepTuDongAPI.PerformClick(),
+                    Sub(d)
+                        d.Controls.OfType(Of ComboBox)().Single().SelectedValue = ky
+                        d.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Chọn").PerformClick()
+                    End Sub)
+                Using answer As New Dialogs()
+                    Dim until = Date.Now.AddSeconds(30)
+                    Do Until answer.Seen.Count > 0 OrElse Date.Now > until
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(20)
+                    Loop
+                    Assert.Equal({"Done: "}, answer.Seen)
+                End Using
+                Dim runs = CType(frm.luDot.Properties.DataSource, DataTable)
+                Dim run = CInt(runs.Rows.Cast(Of DataRow)().Single()("ID_xep_tkb"))
+                Assert.Equal(CObj(ky), CObj(CInt(Connect.ExecuteScalar("SELECT Ky_dang_ky FROM ML_XepTKB_Lan WHERE ID_xep_tkb = " & run))))
+                frm.luDot.EditValue = run
+                Dim v = frm.grvDanhSach
+                Assert.Equal({sk(0) & ":0.0", sk(1) & ":0.5", sk(2) & ":0.5"},
+                             Enumerable.Range(0, v.DataRowCount).Select(Function(h) v.GetRowCellValue(h, "ID_su_kien") & ":" & v.GetRowCellValue(h, "Thu") & "." & v.GetRowCellValue(h, "Tiet")).OrderBy(Function(s) s).ToArray())
+            End Using
+        Finally
+            mdlCommon.gMa_truong = school
+            setting.Value = before
+            server.Stop()
+            Connect.Execute("DELETE FROM ML_XepTKB_SuKien WHERE ID_lop_tc IN (" & l1 & ", " & l2 & ")")
+            Connect.Execute("DELETE FROM ML_XepTKB_LopTinChi WHERE ID_lop_tc IN (" & l1 & ", " & l2 & ")")
+            Connect.Execute("DELETE FROM ML_XepTKB_Lan WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (" & l1 & ", " & l2 & ")")
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & montc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & phong)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
+End Class
