@@ -537,7 +537,6 @@ GO
 
 CREATE TABLE dbo.[MARK_MonChaCon] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [ID_mon] INT,
     [ID_mon_cha] INT,
     [ID_mon_con] INT,
     [So_tin_chi_mon_con] FLOAT,
@@ -688,7 +687,8 @@ CREATE TABLE dbo.[MARK_ToChucThiPhong_TC] (
     [Dot_thi] INT,
     [Ca_thi] INT,
     [Nhom_tiet] INT,
-    [Ghi_chu] NVARCHAR(500)
+    [Ghi_chu] NVARCHAR(500),
+    [ID_thi_ke_hoach] INT
 )
 GO
 

@@ -919,8 +919,8 @@ GO
 CREATE PROCEDURE dbo.TKB_MARK_MonChaCon_Insert @ID_mon_cha INT, @So_tin_chi_mon_cha FLOAT = NULL, @ID_mon_con INT, @So_tin_chi_mon_con FLOAT = NULL, @Ty_le FLOAT = NULL
 AS
 BEGIN
-    INSERT INTO dbo.MARK_MonChaCon (ID_mon, ID_mon_cha, So_tin_chi_mon_cha, ID_mon_con, So_tin_chi_mon_con, Ty_le)
-    VALUES (@ID_mon_con, @ID_mon_cha, @So_tin_chi_mon_cha, @ID_mon_con, @So_tin_chi_mon_con, @Ty_le)
+    INSERT INTO dbo.MARK_MonChaCon (ID_mon_cha, So_tin_chi_mon_cha, ID_mon_con, So_tin_chi_mon_con, Ty_le)
+    VALUES (@ID_mon_cha, @So_tin_chi_mon_cha, @ID_mon_con, @So_tin_chi_mon_con, @Ty_le)
     SELECT SCOPE_IDENTITY() AS ID
 END
 GO
@@ -928,7 +928,7 @@ GO
 CREATE PROCEDURE dbo.TKB_MARK_MonChaCon_Update @ID INT, @ID_mon_cha INT, @So_tin_chi_mon_cha FLOAT = NULL, @ID_mon_con INT, @So_tin_chi_mon_con FLOAT = NULL, @Ty_le FLOAT = NULL
 AS
 BEGIN
-    UPDATE dbo.MARK_MonChaCon SET ID_mon = @ID_mon_con, ID_mon_cha = @ID_mon_cha, So_tin_chi_mon_cha = @So_tin_chi_mon_cha, ID_mon_con = @ID_mon_con,
+    UPDATE dbo.MARK_MonChaCon SET ID_mon_cha = @ID_mon_cha, So_tin_chi_mon_cha = @So_tin_chi_mon_cha, ID_mon_con = @ID_mon_con,
         So_tin_chi_mon_con = @So_tin_chi_mon_con, Ty_le = @Ty_le
     WHERE ID = @ID
 END

@@ -61,6 +61,12 @@ INSERT INTO dbo.dmThamSoHeThong (ID_tham_so, ID_ph, Gia_tri, Ten_tham_so) VALUES
     (N'TBCMH_Min_dang_ky', 13, N'0', N'Điểm TBCMH tối thiểu để đăng ký')
 GO
 
+-- Forecast parameters (ID_ph 7) that the forecast screens (lorlaVia_ThongKe_SoLieu_DuBao*) read by ID_tham_so: the
+-- minimum class size divides the students due, so the forecast can't run without it.
+INSERT INTO dbo.SYS_ThamSoHeThong (ID_tham_so, ID_ph, Gia_tri, Ten_tham_so, Active) VALUES
+    (N'So_Sv_Min_Lop_TC_Mo', 7, N'20', N'Số sinh viên tối thiểu để mở lớp tín chỉ', 1)
+GO
+
 -- Tables copied per year by the yearly-copy screen (lorlaVia_GenBangVaCauTrucBang / mdlCommon.GenBangTuDong):
 -- the term numbers and the years (column Nam) come from the registration terms; one spare year on each side.
 INSERT INTO dbo.Plan_TableAutoGenerator (TableName, HocKyTSql, NamHocTSql, NamHocBienDoDaoDong) VALUES

@@ -402,7 +402,6 @@ Public Class StatisticsTests
         Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & idBm & " WHERE ID_mon = " & ids(1))
         Connect.Execute("UPDATE STU_Lop SET ID_dt = 9904, Nien_khoa = N'" & NamHoc & "', Lop_chuyen_nganh = 1 WHERE ID_lop = " & ids(4))
         Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh, Ly_thuyet, Thuc_hanh) VALUES (9904, " & ids(1) & ", 1, 3, 30, 15)")
-        Connect.Execute("INSERT INTO SYS_ThamSoHeThong (ID_tham_so, ID_ph, Gia_tri) VALUES (N'So_Sv_Min_Lop_TC_Mo', 7, N'1')")
         Dim pick = Sub(he As ComboBox, nam As ComboBox, ky As ComboBox, dot As ComboBox, tu As ComboBox, den As ComboBox)
                        ' the only level is chosen as the screen opens: the cohorts are read when it is chosen again
                        he.SelectedIndex = -1
@@ -436,7 +435,6 @@ Public Class StatisticsTests
             End Using
         Finally
             Connect.Execute("DELETE FROM PLAN_ThongKeSoLieuDuBao_Duỵet WHERE Ky_dang_ky = " & ids(0))
-            Connect.Execute("DELETE FROM SYS_ThamSoHeThong WHERE ID_tham_so = N'So_Sv_Min_Lop_TC_Mo'")
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9904")
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
             DeleteRegistrations(ids)
