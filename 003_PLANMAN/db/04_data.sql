@@ -34,7 +34,7 @@ VALUES (N'00000000-0000-0000-0000-000000000001', N'admin', N'8c6976e5b5410415bde
 GO
 
 -- The administrator is also a staff member: the code joins users to PLAN_GiaoVien on ID_cb = UserID.
-INSERT INTO dbo.PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'00000000-0000-0000-0000-000000000001', N'admin', N'Quản trị hệ thống', 1)
+INSERT INTO dbo.PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active, UserGroup) VALUES (N'00000000-0000-0000-0000-000000000001', N'admin', N'Quản trị hệ thống', 1, 0)
 GO
 
 INSERT INTO dbo.SYS_NguoiDungVaiTro (UserID, ID_vai_tro)
@@ -59,6 +59,12 @@ INSERT INTO dbo.dmThamSoHeThong (ID_tham_so, ID_ph, Gia_tri, Ten_tham_so) VALUES
     (N'So_sv_min', 13, N'20', N'Sĩ số tối thiểu lớp tín chỉ'),
     (N'So_tien_tin_chi', 13, N'0', N'Số tiền một tín chỉ'),
     (N'TBCMH_Min_dang_ky', 13, N'0', N'Điểm TBCMH tối thiểu để đăng ký')
+GO
+
+-- Forecast parameters (ID_ph 7) that the forecast screens (lorlaVia_ThongKe_SoLieu_DuBao*) read by ID_tham_so: the
+-- minimum class size divides the students due, so the forecast can't run without it.
+INSERT INTO dbo.SYS_ThamSoHeThong (ID_tham_so, ID_ph, Gia_tri, Ten_tham_so, Active) VALUES
+    (N'So_Sv_Min_Lop_TC_Mo', 7, N'20', N'Số sinh viên tối thiểu để mở lớp tín chỉ', 1)
 GO
 
 -- Tables copied per year by the yearly-copy screen (lorlaVia_GenBangVaCauTrucBang / mdlCommon.GenBangTuDong):
