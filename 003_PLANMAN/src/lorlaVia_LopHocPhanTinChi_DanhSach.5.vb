@@ -318,7 +318,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         Dim db As DataView = grvLopTinChiTH_List.DataSource
         Dim ID_phong As Integer, Ca As Integer, Thu As Integer, Tu_tiet As Integer
         Dim Den_tiet As Integer, idx_sk As Integer
-        Dim ID_cb As Integer, Tu_ngay As Date, Den_ngay As Date, msg As String = "", int_KTra As Integer = 0
+        Dim ID_cb As Object, Tu_ngay As Date, Den_ngay As Date, msg As String = "", int_KTra As Integer = 0
         Dim lRowHandle As Integer
         Dim isSetChuNhat As Boolean = False
 
