@@ -856,11 +856,8 @@ GO
 CREATE VIEW dbo.[PLAN_ChucDanh] AS SELECT ID_chuc_danh, Chuc_danh AS chuc_danh, Ma_chuc_danh FROM dbo.[dmChucDanh]
 GO
 
-CREATE TABLE dbo.[PLAN_ChucVu] (
-    [ID_chuc_vu] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Chuc_vu] NVARCHAR(200),
-    [Ma_chuc_vu] NVARCHAR(200)
-)
+-- Lecturers' positions as the lecturer list's print reads them: the catalogue that PLAN_GiaoVien.ID_chuc_vu refers to.
+CREATE VIEW dbo.[PLAN_ChucVu] AS SELECT ID_chuc_vu, Chuc_vu, Ma_chuc_vu FROM dbo.[dmChucVu]
 GO
 
 CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTao] (
@@ -1091,11 +1088,8 @@ CREATE TABLE dbo.[PLAN_HinhThucThi] (
 )
 GO
 
-CREATE TABLE dbo.[PLAN_HocHam] (
-    [ID_hoc_ham] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Ma_hoc_ham] NVARCHAR(200),
-    [Ten_hoc_ham] NVARCHAR(200)
-)
+-- Lecturers' academic ranks as the lecturer list's print reads them: the catalogue that PLAN_GiaoVien.ID_hoc_ham refers to.
+CREATE VIEW dbo.[PLAN_HocHam] AS SELECT ID_hoc_ham, Ma_hoc_ham, Ten_hoc_ham FROM dbo.[dmHocHam]
 GO
 
 CREATE TABLE dbo.[PLAN_HocKyDangKy_TC] (
@@ -2086,10 +2080,9 @@ CREATE TABLE dbo.[STU_DM_Excel] (
 )
 GO
 
-CREATE TABLE dbo.[STU_GioiTinh] (
-    [id_gioi_tinh] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [gioi_tinh] NVARCHAR(200)
-)
+-- Genders as the lecturer list's print and the student lists' procedures read them: the catalogue that PLAN_GiaoVien's
+-- and STU_HoSoSinhVien's id_gioi_tinh refer to (the program's own joins read dmGioiTinh).
+CREATE VIEW dbo.[STU_GioiTinh] AS SELECT id_gioi_tinh, gioi_tinh FROM dbo.[dmGioiTinh]
 GO
 
 CREATE TABLE dbo.[STU_He] (

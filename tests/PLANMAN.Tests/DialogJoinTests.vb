@@ -269,13 +269,16 @@ Public Class DialogJoinTests
         End Try
     End Sub
 
-    ' 609 "Thêm": the lecturer is stored with the department chosen in the dialog; the list's print shows the degree and
-    ' the title chosen there.
+    ' 609 "Thêm": the lecturer is stored with the department chosen in the dialog; the list's print shows the gender,
+    ' academic rank, degree, title and position chosen there.
     <Fact>
     Public Sub LecturerList_StoresTheChosenDepartment_AndPrintsDegreeAndTitle()
         Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn học vị')")
         Dim idHv = NewId("INSERT INTO dmHocVi (Hoc_vi, Ma_hoc_vi) VALUES (N'Tiến sĩ thử', N'TS-T')")
         Dim idCd = NewId("INSERT INTO dmChucDanh (Chuc_danh, Ma_chuc_danh) VALUES (N'Giảng viên chính thử', N'GVC-T')")
+        Dim idGt = NewId("INSERT INTO dmGioiTinh (gioi_tinh) VALUES (N'Giới tính thử')")
+        Dim idHh = NewId("INSERT INTO dmHocHam (Ma_hoc_ham, Ten_hoc_ham) VALUES (N'PGS-T', N'Phó giáo sư thử')")
+        Dim idCv = NewId("INSERT INTO dmChucVu (Chuc_vu, Ma_chuc_vu) VALUES (N'Trưởng khoa thử', N'TK-T')")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String), printed As New List(Of String)
@@ -286,8 +289,11 @@ Public Class DialogJoinTests
                                                        boxes(0).Text = "HV-CB1"
                                                        boxes(1).Text = "Giảng viên học vị"
                                                        Dim lists = d.Controls.OfType(Of ComboBox)().ToList()
+                                                       lists(0).SelectedValue = idGt
+                                                       lists(2).SelectedValue = idHh
                                                        lists(3).SelectedValue = idHv
                                                        lists(4).SelectedValue = idCd
+                                                       lists(5).SelectedValue = idCv
                                                        CType(d, frmGiaoVien).cmbBoMon.SelectedValue = idBm
                                                        d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Lưu").PerformClick()
                                                    End Sub)
@@ -299,10 +305,16 @@ Public Class DialogJoinTests
             Assert.Equal(idBm, CInt(Connect.ExecuteScalar("SELECT ID_bm FROM PLAN_GiaoVien WHERE Ma_cb = N'HV-CB1'")))
             Assert.Contains("Tiến sĩ thử", printed)
             Assert.Contains("Giảng viên chính thử", printed)
+            Assert.Contains("Giới tính thử", printed)
+            Assert.Contains("Phó giáo sư thử", printed)
+            Assert.Contains("Trưởng khoa thử", printed)
         Finally
             Connect.Execute("DELETE FROM dmBoMonGiangVien WHERE ID_bm = " & idBm)
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE Ma_cb = N'HV-CB1'")
             Connect.Execute("DELETE FROM dmChucDanh WHERE ID_chuc_danh = " & idCd)
+            Connect.Execute("DELETE FROM dmGioiTinh WHERE id_gioi_tinh = " & idGt)
+            Connect.Execute("DELETE FROM dmHocHam WHERE ID_hoc_ham = " & idHh)
+            Connect.Execute("DELETE FROM dmChucVu WHERE ID_chuc_vu = " & idCv)
             Connect.Execute("DELETE FROM dmHocVi WHERE ID_hoc_vi = " & idHv)
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
         End Try
