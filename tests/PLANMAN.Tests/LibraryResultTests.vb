@@ -15,6 +15,10 @@ Public Class LibraryResultTests
         Return GetType(TimetableClashTests).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
     End Function
 
+    Private Shared Function Opening(name As String, ParamArray args As Object()) As Object
+        Return GetType(ClassOpeningTests).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
+    End Function
+
     ' ---- 603 frmImportMonHoc: a new subject keeps its second exam form and its study-guide periods.
     <Fact>
     Public Sub ImportMonHoc_StoresANewSubjectsSecondExamFormAndStudyGuide()
@@ -129,16 +133,80 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
-    ' ---- 106 frmSaoChepAllNamCuSangNamMoi, then 102 frmKeHoachMonChiTietList_New: a copied week shows its periods.
+    ' ---- 302 lorlaVia_LopHocPhanTinChi_DanhSach: a catalogue class without level or speciality does not stop the screen; the
+    ' period's subjects are listed.
     <Fact>
-    Public Sub SaoChepNamCuSangNamMoi_CopiedWeekShowsItsPeriodsInTheSubjectPlan()
+    Public Sub LopHocPhanTinChi_ListsThePeriodsSubjects_WithAClassWithoutLevelOrSpeciality()
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Tinh_chat, Ra_truong) VALUES (N'LR-KHONG-HE', 2097, 0, 0)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2097-2098', 1, '2097-09-01', '2097-12-31')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LR-302', N'Môn LR không hệ')")
+        Dim idMonTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & ky & ", " & idMon & ", 3, N'LR-302')")
+        Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & idMonTc & ", 0, 2097, 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_LopHocPhanTinChi_DanhSach(), answer As New Dialogs("Chọn")
+                frm.Show()
+                frm.Open_KeHoachKy.PerformClick()
+                Assert.Equal({"Chọn đợt đăng ký: "}, answer.Seen)
+                Assert.Equal(1, frm.grvHocPhanTC.RowCount)
+                Assert.Equal("Môn LR không hệ", frm.grvHocPhanTC.GetRowCellValue(0, "Ten_mon"))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & idMonTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & idMonTc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+        End Try
+    End Sub
+
+    ' ---- 301 frmMoLopVaPhanPhong, "Tạo lớp phi chính quy" (lorlaVia_ThemLopTinChiVALLALIN), import of a timetable sheet: the
+    ' sheet's class is stored as the lecture class the import makes.
+    <Fact>
+    Public Sub ThemLopTinChiVALLALIN_ImportedClassIsStoredAsALectureClass()
+        Dim d = CType(Opening("Make"), Integer()())
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh, Ly_thuyet, Thuc_hanh) VALUES (N'LR-NHAP', N'Môn LR nhập', 2, 30, 0)")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "lr_tkb_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using pkg As New ExcelPackage(New IO.FileInfo(file))
+            pkg.Workbook.Worksheets.Add("TKB").Cells("A1").LoadFromArrays({
+                New Object() {"NgayDau", "TuanDau", "MaHP", "MalopHP", "NhomTKB", "TenLopHP", "TuanHoc", "TKB", "Ten_lops", "Khoa", "KhoaHoc", "SL", "MaGV"},
+                New Object() {"2031-09-03", 1, "LR-NHAP", "LR-NHAP", "1", "LR-NHAP 1", "", "", "", "", "", 40, ""}})
+            pkg.Save()
+        End Using
+        Try
+            Dim sheet = GetType(TermAndImportTests).GetMethod("Import", BindingFlags.NonPublic Or BindingFlags.Static)
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim dlg = TryCast(f, lorlaVia_ThemLopTinChiVALLALIN)
+                                                              If dlg Is Nothing Then Return CBool(sheet.Invoke(Nothing, {f, file}))
+                                                              dlg.btnImportTkbBELTAREX.PerformClick()
+                                                              Return False
+                                                          End Function),
+                  frm = CType(Opening("Open", d, False), frmMoLopVaPhanPhong)
+                frm.btnTaoLopTinChiPhiChinhQuy.PerformClick()
+                Assert.Contains(answer.Seen, Function(x) x.Contains("Thành công"))
+            End Using
+            Dim stored = Connect.SelectTable("SELECT l.isThuc_hanh FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp = N'LR-NHAP 1'")
+            Assert.Equal({"False"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r(0))))
+        Finally
+            Opening("Drop", New Object() {d})
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ' ---- 106 frmSaoChepAllNamCuSangNamMoi, then 102 frmKeHoachMonChiTietList_New: a copied week shows its periods, in the grid
+    ' and in the department's progress print.
+    <Fact>
+    Public Sub SaoChepNamCuSangNamMoi_CopiedWeekShowsItsPeriodsInTheSubjectPlanAndItsPrint()
         Dim y = Date.Today.Year - 3
         Dim nams = {y & "-" & (y + 1), (y + 1) & "-" & (y + 2)}
         Dim plans = nams.Select(Function(n) PlanTests.NewTermPlan(n)).ToArray()
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ LR')")
         Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN LR')")
         Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (" & idHe & ")")
-        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LR-SN', N'Môn LR sao chép')")
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn LR sao chép')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'LR-SN', N'Môn LR sao chép', " & idBm & ")")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan) VALUES (1, N'" & nams(1) & "', 1, 1, 2)")
         Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (" & idDt & ", " & idMon & ", 1, 3)")
         Dim lops = {0, 1}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_dt, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'LR-LOP" & i & "', " & idHe & ", " & idCn & ", " & idDt & ", " & (60 + i) & ", N'" & (y + i) & "-" & (y + i + 4) & "', 0)")).ToArray()
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, So_hoc_trinh) VALUES (" & lops(0) & ", " & idMon & ", 1, N'" & nams(0) & "', 30, 15, 3)")
@@ -161,6 +229,16 @@ Public Class LibraryResultTests
                 Dim view = frm.grvDanhSach
                 Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "LR-LOP1")
                 Assert.Equal("6", view.GetRowCellValue(h, "T." & plans(1)(2)).ToString)
+                Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                           Dim bm = TryCast(d, lorlaVia_LuaChonBoMon)
+                                                           If bm Is Nothing Then Return
+                                                           CType(bm.grvDanhSach.DataSource, DataView).Cast(Of DataRowView).Single(Function(r) CInt(r("ID_bm")) = idBm)("Chon") = True
+                                                           bm.btnLuu.PerformClick()
+                                                       End Sub)
+                    frm.luDot.EditValue = ky
+                    frm.barKeHoachGiangDayBoMon.PerformClick()
+                End Using
+                Assert.Contains("6", PlanTests.PreviewTexts())
             End Using
         Finally
             Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_mon = " & idMon & ")")
@@ -169,6 +247,8 @@ Public Class LibraryResultTests
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
             For Each n In nams
