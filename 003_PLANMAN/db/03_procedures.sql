@@ -59,7 +59,7 @@ GO
 CREATE PROCEDURE dbo.PLAN_KeHoachMonChiTiet_LoadByBoMon @Hoc_ky INT, @Nam_hoc NVARCHAR(20), @ID_bm INT = 0
 AS
 BEGIN
-    SELECT a.*, a.So_tiet AS Tong_tiet, t.Tuan_thu, b.ID_lop, b.ID_mon
+    SELECT a.*, ISNULL(a.So_tiet, ISNULL(a.So_tiet_ly_thuyet, 0) + ISNULL(a.So_tiet_thuc_hanh, 0)) AS Tong_tiet, t.Tuan_thu, b.ID_lop, b.ID_mon
     FROM dbo.PLAN_KehoachMonChiTiet a
     JOIN dbo.PLAN_KeHoachMon b ON b.ID_kh_mon = a.ID_kh_mon
     JOIN dbo.dmMonHoc m ON m.ID_mon = b.ID_mon
@@ -919,8 +919,8 @@ GO
 CREATE PROCEDURE dbo.TKB_MARK_MonChaCon_Insert @ID_mon_cha INT, @So_tin_chi_mon_cha FLOAT = NULL, @ID_mon_con INT, @So_tin_chi_mon_con FLOAT = NULL, @Ty_le FLOAT = NULL
 AS
 BEGIN
-    INSERT INTO dbo.MARK_MonChaCon (ID_mon, ID_mon_cha, So_tin_chi_mon_cha, ID_mon_con, So_tin_chi_mon_con, Ty_le)
-    VALUES (@ID_mon_con, @ID_mon_cha, @So_tin_chi_mon_cha, @ID_mon_con, @So_tin_chi_mon_con, @Ty_le)
+    INSERT INTO dbo.MARK_MonChaCon (ID_mon_cha, So_tin_chi_mon_cha, ID_mon_con, So_tin_chi_mon_con, Ty_le)
+    VALUES (@ID_mon_cha, @So_tin_chi_mon_cha, @ID_mon_con, @So_tin_chi_mon_con, @Ty_le)
     SELECT SCOPE_IDENTITY() AS ID
 END
 GO
@@ -928,7 +928,7 @@ GO
 CREATE PROCEDURE dbo.TKB_MARK_MonChaCon_Update @ID INT, @ID_mon_cha INT, @So_tin_chi_mon_cha FLOAT = NULL, @ID_mon_con INT, @So_tin_chi_mon_con FLOAT = NULL, @Ty_le FLOAT = NULL
 AS
 BEGIN
-    UPDATE dbo.MARK_MonChaCon SET ID_mon = @ID_mon_con, ID_mon_cha = @ID_mon_cha, So_tin_chi_mon_cha = @So_tin_chi_mon_cha, ID_mon_con = @ID_mon_con,
+    UPDATE dbo.MARK_MonChaCon SET ID_mon_cha = @ID_mon_cha, So_tin_chi_mon_cha = @So_tin_chi_mon_cha, ID_mon_con = @ID_mon_con,
         So_tin_chi_mon_con = @So_tin_chi_mon_con, Ty_le = @Ty_le
     WHERE ID = @ID
 END
