@@ -537,7 +537,6 @@ GO
 
 CREATE TABLE dbo.[MARK_MonChaCon] (
     [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [ID_mon] INT,
     [ID_mon_cha] INT,
     [ID_mon_con] INT,
     [So_tin_chi_mon_con] FLOAT,
@@ -688,7 +687,8 @@ CREATE TABLE dbo.[MARK_ToChucThiPhong_TC] (
     [Dot_thi] INT,
     [Ca_thi] INT,
     [Nhom_tiet] INT,
-    [Ghi_chu] NVARCHAR(500)
+    [Ghi_chu] NVARCHAR(500),
+    [ID_thi_ke_hoach] INT
 )
 GO
 
@@ -852,18 +852,12 @@ CREATE TABLE dbo.[PLAN_CanBo_CoiThi2_DuKien] (
 )
 GO
 
-CREATE TABLE dbo.[PLAN_ChucDanh] (
-    [ID_chuc_danh] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [chuc_danh] NVARCHAR(200),
-    [Ma_chuc_danh] NVARCHAR(200)
-)
+-- Lecturers' titles as the lecturer list's print reads them: the catalogue that PLAN_GiaoVien.ID_chuc_danh refers to.
+CREATE VIEW dbo.[PLAN_ChucDanh] AS SELECT ID_chuc_danh, Chuc_danh AS chuc_danh, Ma_chuc_danh FROM dbo.[dmChucDanh]
 GO
 
-CREATE TABLE dbo.[PLAN_ChucVu] (
-    [ID_chuc_vu] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Chuc_vu] NVARCHAR(200),
-    [Ma_chuc_vu] NVARCHAR(200)
-)
+-- Lecturers' positions as the lecturer list's print reads them: the catalogue that PLAN_GiaoVien.ID_chuc_vu refers to.
+CREATE VIEW dbo.[PLAN_ChucVu] AS SELECT ID_chuc_vu, Chuc_vu, Ma_chuc_vu FROM dbo.[dmChucVu]
 GO
 
 CREATE TABLE dbo.[PLAN_ChuongTrinhDaoTao] (
@@ -1068,7 +1062,7 @@ CREATE TABLE dbo.[PLAN_GiaoVien] (
     [Ngay_sinh] DATETIME,
     [SDT] NVARCHAR(200),
     [Thinh_giang] BIT DEFAULT 0,
-    [UserGroup] INT,
+    [UserGroup] INT DEFAULT 2,
     [Email] NVARCHAR(200)
 )
 GO
@@ -1094,11 +1088,8 @@ CREATE TABLE dbo.[PLAN_HinhThucThi] (
 )
 GO
 
-CREATE TABLE dbo.[PLAN_HocHam] (
-    [ID_hoc_ham] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [Ma_hoc_ham] NVARCHAR(200),
-    [Ten_hoc_ham] NVARCHAR(200)
-)
+-- Lecturers' academic ranks as the lecturer list's print reads them: the catalogue that PLAN_GiaoVien.ID_hoc_ham refers to.
+CREATE VIEW dbo.[PLAN_HocHam] AS SELECT ID_hoc_ham, Ma_hoc_ham, Ten_hoc_ham FROM dbo.[dmHocHam]
 GO
 
 CREATE TABLE dbo.[PLAN_HocKyDangKy_TC] (
@@ -1135,11 +1126,8 @@ CREATE TABLE dbo.[PLAN_HocKyDangKyDuKien_TC] (
 )
 GO
 
-CREATE TABLE dbo.[PLAN_HocVi] (
-    [ID_hoc_vi] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [hoc_vi] NVARCHAR(200),
-    [Ma_hoc_vi] NVARCHAR(200)
-)
+-- Lecturers' degrees as the lecturer list's print reads them: the catalogue that PLAN_GiaoVien.ID_hoc_vi refers to.
+CREATE VIEW dbo.[PLAN_HocVi] AS SELECT ID_hoc_vi, Hoc_vi AS hoc_vi, Ma_hoc_vi FROM dbo.[dmHocVi]
 GO
 
 CREATE TABLE dbo.[PLAN_KeHoach_Nganh_ThucTap] (
@@ -2092,10 +2080,9 @@ CREATE TABLE dbo.[STU_DM_Excel] (
 )
 GO
 
-CREATE TABLE dbo.[STU_GioiTinh] (
-    [id_gioi_tinh] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    [gioi_tinh] NVARCHAR(200)
-)
+-- Genders as the lecturer list's print and the student lists' procedures read them: the catalogue that PLAN_GiaoVien's
+-- and STU_HoSoSinhVien's id_gioi_tinh refer to (the program's own joins read dmGioiTinh).
+CREATE VIEW dbo.[STU_GioiTinh] AS SELECT id_gioi_tinh, gioi_tinh FROM dbo.[dmGioiTinh]
 GO
 
 CREATE TABLE dbo.[STU_He] (

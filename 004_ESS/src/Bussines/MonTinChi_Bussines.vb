@@ -132,16 +132,16 @@ Namespace ESS.Bussines
             Return N(S("SELECT COUNT(*) FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = @k AND ID_mon = @m AND So_tin_chi = @s", P("@k", Ky_dang_ky), P("@m", ID_mon), P("@s", So_tin_chi))) > 0
         End Function
 
-        ' True when no class of the period carries that name yet.
+        ' True when a class of the period already carries that name (the callers then refuse it).
         Public Function KiemTra_MonTinChi_Ten(Ky_dang_ky As Integer, Ten_lop_hp As String) As Boolean
             Return N(S("SELECT COUNT(*) FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = @k AND l.Ten_lop_hp = @t",
-                       P("@k", Ky_dang_ky), P("@t", If(Ten_lop_hp, "").Trim))) = 0
+                       P("@k", Ky_dang_ky), P("@t", If(Ten_lop_hp, "").Trim))) > 0
         End Function
 
         ' The same, ignoring the classes of subject ID_mon_tc.
         Public Function KiemTra_MonTinChi_TenUpdate(ID_mon_tc As Integer, Ky_dang_ky As Integer, Ten_lop_hp As String) As Boolean
             Return N(S("SELECT COUNT(*) FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = @k AND l.Ten_lop_hp = @t AND l.ID_mon_tc <> @m",
-                       P("@k", Ky_dang_ky), P("@t", If(Ten_lop_hp, "").Trim), P("@m", ID_mon_tc))) = 0
+                       P("@k", Ky_dang_ky), P("@t", If(Ten_lop_hp, "").Trim), P("@m", ID_mon_tc))) > 0
         End Function
 
         ' Subjects of the period with their name and class count.
@@ -169,7 +169,7 @@ Namespace ESS.Bussines
         ' Programme subjects to open as credit classes, filtered by knowledge block, term, compulsory/elective and programme (0 = any).
         Public Function HienThi_ESSDanhSachMonTinChi(ID_kien_thuc As Integer, Ky_thu As Integer, Bat_buoc As Boolean, Tu_chon As Boolean, ID_he As Integer, ID_khoa As Integer,
                                                      ID_nganh As Integer, ID_chuyen_nganh As Integer, Khoa_hoc As Integer) As DataTable
-            Return Q("SELECT DISTINCT ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Ky_thu, ct.Tu_chon, ct.Kien_thuc, CAST(0 AS BIT) AS Chon " &
+            Return Q("SELECT DISTINCT ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Ky_thu, ct.Tu_chon, ct.Kien_thuc, ct.He_so, CAST(0 AS BIT) AS Chon " &
                 "FROM PLAN_ChuongTrinhDaoTaoChiTiet ct JOIN PLAN_ChuongTrinhDaoTao d ON d.ID_dt = ct.ID_dt JOIN dmMonHoc dm ON dm.ID_mon = ct.ID_mon " &
                 "LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = d.ID_chuyen_nganh " &
                 "WHERE (@kt = 0 OR ct.Kien_thuc = @kt) AND (@ky = 0 OR ct.Ky_thu = @ky) AND ((@bb = 1 AND ISNULL(ct.Tu_chon,0) = 0) OR (@tc = 1 AND ct.Tu_chon = 1) OR (@bb = 0 AND @tc = 0)) " &
@@ -199,8 +199,13 @@ Namespace ESS.Bussines
             "ID_cb, ID_cb2, ID_cb3, ID_cb4, ID_cb5, ID_phong, ID_kh_mon, Nhom_nganh, Nhom_chuyen_nganh, Nhom_dang_ky, Loai_lop, ID_lop_con, He_so_ngoai_gio, is_MienHoc"
 
         ' Adds the class (the next STT_lop of its subject when none is given), with the administrative classes of ID_lops as its registration scope.
+        ' A class linked to a lecture class (ID_lop_lt) is one of its practice groups, named after it when no name is given.
         Public Function ThemMoi_ESSLopTinChi(o As ESSLopTinChi) As Integer
             If o.STT_lop <= 0 Then o.STT_lop = N(S("SELECT ISNULL(MAX(STT_lop),0) + 1 FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = @m", P("@m", o.ID_mon_tc)))
+            If o.ID_lop_lt > 0 Then
+                o.isThuc_hanh = True
+                If String.IsNullOrEmpty(o.Ten_lop_hp) Then o.Ten_lop_hp = Str(S("SELECT Ten_lop_hp FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = @l", P("@l", o.ID_lop_lt))) & " - N" & o.STT_lop
+            End If
             o.ID_lop_tc = N(S("INSERT INTO PLAN_LopTinChi_TC (" & LopCols & ", Huy_lop) VALUES (@" & LopCols.Replace(", ", ", @") & ", 0); SELECT SCOPE_IDENTITY()", LopParams(o).ToArray))
             For Each s As String In If(o.ID_lops, "").Split(","c)
                 If IsNumeric(s) AndAlso Not CheckExist_tkbPhamViDangKyLop(o.ID_lop_tc, CInt(s)) Then ThemMoi_ESStkbPhamViDangKyLop(o.ID_lop_tc, CInt(s))
@@ -208,9 +213,8 @@ Namespace ESS.Bussines
             Return o.ID_lop_tc
         End Function
 
-        ' A practice group: a class linked to its lecture class (ID_lop_lt).
+        ' Adds the class as its caller hands it: the imports and copies add lecture classes through it too (isThuc_hanh False).
         Public Function ThemMoi_ESSLopTinChiThucHanh(o As ESSLopTinChi) As Integer
-            o.isThuc_hanh = True
             Return ThemMoi_ESSLopTinChi(o)
         End Function
 
@@ -327,7 +331,7 @@ Namespace ESS.Bussines
 
         ' Programme scope of a subject (PLAN_PhamViDangKy_TC) with names.
         Public Function HienThi_PhamViDangKyTheoMonTinChi(ID_mon_tc As Integer) As DataTable
-            Return Q("SELECT p.ID_mon_tc, p.ID_he, h.Ten_he, p.ID_khoa, k.Ten_khoa, p.ID_nganh, p.ID_chuyen_nganh, cn.Chuyen_nganh, p.Khoa_hoc FROM PLAN_PhamViDangKy_TC p " &
+            Return Q("SELECT CAST(0 AS BIT) AS Chon, p.ID_mon_tc, p.ID_he, h.Ten_he, p.ID_khoa, k.Ten_khoa, p.ID_nganh, p.ID_chuyen_nganh, cn.Chuyen_nganh, p.Khoa_hoc FROM PLAN_PhamViDangKy_TC p " &
                      "LEFT JOIN dmHe h ON h.ID_he = p.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = p.ID_khoa LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = p.ID_chuyen_nganh WHERE p.ID_mon_tc = @m", P("@m", ID_mon_tc))
         End Function
 

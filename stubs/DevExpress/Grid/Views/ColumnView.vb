@@ -283,6 +283,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
 
         Friend Sub SetDataSource(src As Object, member As String)
+            Dim oldList = _list
             Dim bl = TryCast(_list, IBindingList)
             If bl IsNot Nothing Then RemoveHandler bl.ListChanged, AddressOf OnListChanged
             If _table IsNot Nothing Then RemoveHandler _table.ColumnChanged, AddressOf OnColumnChanged
@@ -314,8 +315,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
             _unbound.Clear()
             _newRow = Nothing
-            _selRows.Clear()
-            _selCells.Clear()
+            ' (the list the view already shows, bound again, keeps its selected rows: a look-up's ticks as its drop-down opens again)
+            If _list IsNot oldList Then
+                _selRows.Clear()
+                _selCells.Clear()
+            End If
             _dirty = True
             Dim old = _focused
             _focused = GridControl.InvalidRowHandle
@@ -689,6 +693,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim txt = g.Column.GetCaption() & ": " & DisplayTextOf(g.Column, g.Value, rowHandle)
             Dim parts As New List(Of String)
             For Each s As GridGroupSummaryItem In GroupSummary
+                ' (an item shown under a column that has left the view, e.g. by Columns.Clear, is not shown)
+                If s.ShowInGroupColumnFooter IsNot Nothing AndAlso Not _columns.Contains(s.ShowInGroupColumnFooter) Then Continue For
                 Dim v = GroupSummaryValue(g, s)
                 If v Is Nothing Then Continue For
                 parts.Add(If(String.IsNullOrEmpty(s.DisplayFormat), Convert.ToString(v), String.Format(s.DisplayFormat, v)))
@@ -1034,7 +1040,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
             CommitNewRow()
             _focused = value
-            If Not OptionsSelection.MultiSelect OrElse moveHost Then
+            ' (rows ticked in a check-box column stay ticked as the focus moves)
+            If Not OptionsSelection.MultiSelect OrElse (moveHost AndAlso OptionsSelection.MultiSelectMode <> GridMultiSelectMode.CheckBoxRowSelect) Then
                 _selRows.Clear()
                 _selCells.Clear()
                 If OptionsSelection.MultiSelect AndAlso IsValidRowHandle(value) Then
