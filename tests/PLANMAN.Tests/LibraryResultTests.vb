@@ -133,6 +133,22 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
+    ' ---- 302 lorlaVia_LopHocPhanTinChi_DanhSach: the room look-up of the lecture and practice class grids shows the room's name.
+    <Fact>
+    Public Sub LopHocPhanTinChi_RoomLookUpShowsTheRoomsName()
+        Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
+        Try
+            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach)
+                Assert.Equal("TC-P1", frm.grvLopTinChiLT_List.GetRowCellDisplayText(1, frm.colID_phong))
+                frm.grvLopTinChiLT_List.FocusedRowHandle = 0
+                frm.grvLopTinChiLT_List.SelectRow(0)
+                Assert.Equal("TC-P1", frm.grvLopTinChiTH_List.GetRowCellDisplayText(0, frm.colID_phong1))
+            End Using
+        Finally
+            Clash("Remove", k)
+        End Try
+    End Sub
+
     ' ---- 302 lorlaVia_LopHocPhanTinChi_DanhSach: a catalogue class without level or speciality does not stop the screen; the
     ' period's subjects are listed.
     <Fact>

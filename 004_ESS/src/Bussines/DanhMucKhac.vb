@@ -86,7 +86,7 @@ Namespace ESS.Bussines
         End Function
 
         Public Function DanhSachPhongHoc() As DataTable
-            Return Q(Sel & "ORDER BY n.Ten_nha, p.So_phong")
+            Return Q(Sel.Replace(" FROM dmPhongHoc", ", p.So_phong AS Ten_phong FROM dmPhongHoc") & "ORDER BY n.Ten_nha, p.So_phong")
         End Function
     End Class
 
