@@ -149,6 +149,31 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
+    ' ---- 302 lorlaVia_LopHocPhanTinChi_DanhSach, opened on a period: the subject list draws "Tên học phần" (its rows' Ten_mon)
+    ' in the list's own font (Times New Roman 12), Vietnamese marks included.
+    <Fact>
+    Public Sub LopHocPhanTinChi_SubjectListDrawsTheSubjectsName()
+        Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
+        Try
+            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach)
+                Dim grid = frm.grcHocPhanTC.Controls.OfType(Of DataGridView)().Single()
+                Dim col = grid.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.HeaderText = "Tên học phần").Index
+                Dim row = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(col).FormattedValue) = "TC Mạng máy tính").Index
+                Dim cell = grid.GetCellDisplayRectangle(col, row, False)
+                Using shot As New System.Drawing.Bitmap(grid.Width, grid.Height)
+                    grid.DrawToBitmap(shot, New System.Drawing.Rectangle(0, 0, grid.Width, grid.Height))
+                    ' The letters: pixels of the cell unlike its back colour (taken at the cell's empty right end).
+                    Dim back = shot.GetPixel(cell.Right - 4, cell.Top + 4)
+                    Dim ink = Aggregate x In Enumerable.Range(cell.Left + 1, cell.Width - 2) From y In Enumerable.Range(cell.Top + 1, cell.Height - 2)
+                              Where Math.Abs(shot.GetPixel(x, y).GetBrightness() - back.GetBrightness()) > 0.3 Into Count()
+                    Assert.True(ink > 50, "Tên học phần drawn with " & ink & " pixels")
+                End Using
+            End Using
+        Finally
+            Clash("Remove", k)
+        End Try
+    End Sub
+
     ' ---- 302 lorlaVia_LopHocPhanTinChi_DanhSach: a catalogue class without level or speciality does not stop the screen; the
     ' period's subjects are listed.
     <Fact>

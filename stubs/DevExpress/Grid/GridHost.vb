@@ -231,7 +231,9 @@ Namespace DevExpress.XtraGrid
             ColumnHeadersVisible = ov.ShowColumnHeaders OrElse Banded IsNot Nothing
             RowHeadersVisible = ov.ShowIndicator OrElse CheckBoxSelect
             RowHeadersWidth = If(_view.IndicatorWidth > 0, Math.Max(4, _view.IndicatorWidth), 30)
-            RowTemplate.Height = If(_view.RowHeight > 0, _view.RowHeight, 22)
+            ' Rows fit their font, as DevExpress sizes them: Mono's text cell draws nothing in a row lower than the line (a
+            ' Vietnamese line stands 1-2 px above Font.Height) plus 4 px.
+            RowTemplate.Height = If(_view.RowHeight > 0, _view.RowHeight, Math.Max(22, If(DefaultCellStyle.Font, Font).Height + 6))
             AutoSizeRowsMode = If(ov.RowAutoHeight, DataGridViewAutoSizeRowsMode.DisplayedCells, DataGridViewAutoSizeRowsMode.None)
             Dim sel = _view.OptionsSelection
             MultiSelect = sel.MultiSelect
