@@ -174,6 +174,35 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
+    ' ---- 302 lorlaVia_LopHocPhanTinChi_DanhSach, "Thêm học phần tín chỉ": the programme subjects offered for the chosen level and
+    ' term show their exercise and discussion periods ("Bài tập", "Thảo luận").
+    <Fact>
+    Public Sub LopHocPhanTinChi_AddSubjectListShowsTheProgrammesExerciseAndDiscussionPeriods()
+        Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
+        Dim dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, Khoa_hoc) VALUES (" & k("he") & ", 2099)")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh, Ly_thuyet, Thuc_hanh, Bai_tap, Bai_tap_lon, He_so) VALUES (" & dt & ", " & k("mon") & ", 1, 3, 30, 0, 8, 7, 1)")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (81, N'Ca LR sáng'), (82, N'Ca LR chiều')")
+        Dim shown As String = ""
+        Try
+            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach),
+                  answer As New ModalForms(Sub(f)
+                                               Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_TaoLop)
+                                               If d Is Nothing Then Return
+                                               d.cmbID_he.SelectedValue = k("he")
+                                               d.cmbKy_thu.SelectedIndex = 0
+                                               shown = String.Join("|", {"Ky_hieu", "Bai_tap", "Bai_tap_lon"}.Select(Function(c) d.grvHocPhanTC.GetRowCellDisplayText(0, c)))
+                                           End Sub)
+                frm.Them_HocPhan.PerformClick()
+            End Using
+            Assert.Equal("TC-M|8|7", shown)
+        Finally
+            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca IN (81, 82)")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & dt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
+            Clash("Remove", k)
+        End Try
+    End Sub
+
     ' ---- 302 lorlaVia_LopHocPhanTinChi_DanhSach: a catalogue class without level or speciality does not stop the screen; the
     ' period's subjects are listed.
     <Fact>
@@ -409,4 +438,5 @@ Public Class LibraryResultTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+
 End Class

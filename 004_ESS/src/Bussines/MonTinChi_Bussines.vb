@@ -169,7 +169,7 @@ Namespace ESS.Bussines
         ' Programme subjects to open as credit classes, filtered by knowledge block, term, compulsory/elective and programme (0 = any).
         Public Function HienThi_ESSDanhSachMonTinChi(ID_kien_thuc As Integer, Ky_thu As Integer, Bat_buoc As Boolean, Tu_chon As Boolean, ID_he As Integer, ID_khoa As Integer,
                                                      ID_nganh As Integer, ID_chuyen_nganh As Integer, Khoa_hoc As Integer) As DataTable
-            Return Q("SELECT DISTINCT ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Ky_thu, ct.Tu_chon, ct.Kien_thuc, ct.He_so, CAST(0 AS BIT) AS Chon " &
+            Return Q("SELECT DISTINCT ct.ID_mon, dm.Ky_hieu, dm.Ten_mon, ct.So_hoc_trinh, ct.Ly_thuyet, ct.Thuc_hanh, ct.Bai_tap, ct.Bai_tap_lon, ct.Ky_thu, ct.Tu_chon, ct.Kien_thuc, ct.He_so, CAST(0 AS BIT) AS Chon " &
                 "FROM PLAN_ChuongTrinhDaoTaoChiTiet ct JOIN PLAN_ChuongTrinhDaoTao d ON d.ID_dt = ct.ID_dt JOIN dmMonHoc dm ON dm.ID_mon = ct.ID_mon " &
                 "LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = d.ID_chuyen_nganh " &
                 "WHERE (@kt = 0 OR ct.Kien_thuc = @kt) AND (@ky = 0 OR ct.Ky_thu = @ky) AND ((@bb = 1 AND ISNULL(ct.Tu_chon,0) = 0) OR (@tc = 1 AND ct.Tu_chon = 1) OR (@bb = 0 AND @tc = 0)) " &
