@@ -439,4 +439,30 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
+    ' ---- 330 lorlaVia_ThietLapBienLaiDanhSach: after a programme's settings are saved through its row's "Cài đặt" button, the
+    ' reloaded list still shows "Tên hệ" (the first column).
+    <Fact>
+    Public Sub ThietLapBienLaiDanhSach_ReloadedListShowsTheProgrammesName()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ biên lai LR')")
+        Connect.Execute("INSERT INTO dmBienLaiThietLap (ID_he, Cho_phep_nop_online, Thu_hoc_phi, Thu_khoan_khac) VALUES (" & idHe & ", 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThietLapBienLaiDanhSach(),
+                  answer As New ModalForms(Sub(f) If TypeOf f Is lorlaVia_ThietLapBienLai Then CType(f, lorlaVia_ThietLapBienLai).btnLuu.PerformClick())
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                Dim row = Function() Enumerable.Range(0, view.DataRowCount).First(Function(r) CInt(view.GetRowCellValue(r, "ID_he")) = idHe)
+                view.FocusedRowHandle = row()
+                CatalogueScreenTests.PressCell(view, frm.GridColumn7)
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Thành công"))
+                Dim grid = frm.grcDanhSach.Controls.OfType(Of DataGridView)().Single()
+                Dim col = grid.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.HeaderText = "Tên hệ")
+                Assert.Equal("Hệ biên lai LR", CStr(grid.Rows(row() + 1).Cells(col.Index).FormattedValue))
+                Assert.Equal(col.Width, grid.GetColumnDisplayRectangle(col.Index, False).Width)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmBienLaiThietLap WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class

@@ -314,7 +314,10 @@ Namespace DevExpress.XtraGrid
             If Not Columns(ci).Visible Then Return
             _syncing += 1
             Try
-                If CurrentCell Is Nothing OrElse CurrentCell.RowIndex <> r OrElse CurrentCell.ColumnIndex <> ci Then CurrentCell = Rows(r).Cells(ci)
+                ' Columns that fill the width never scroll sideways (as in DevExpress); Mono scrolls a last column that its fill leaves
+                ' a pixel too wide all the way, hiding the first column: the row is scrolled to through the first column.
+                If CurrentCell Is Nothing OrElse CurrentCell.RowIndex <> r OrElse CurrentCell.ColumnIndex <> ci Then CurrentCell = Rows(r).Cells(If(ScrollBars = ScrollBars.Vertical, Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index, ci))
+                If ScrollBars = ScrollBars.Vertical AndAlso CurrentCell.ColumnIndex <> ci Then SetCurrentCellAddressCore(ci, r, True, False, False)
             Catch
             Finally
                 _syncing -= 1
