@@ -144,4 +144,30 @@ Public Class LayoutTests
             Assert.Empty(main.MdiChildren)
         End Using
     End Sub
+
+    ' 705 loads its first list on a worker thread, which shows, captions and closes the wait form from there:
+    ' once the list is shown no wait form stays open.
+    <Fact>
+    Public Sub QuanLyNotification_TheWorkersWaitFormClosesOnceTheListIsShown()
+        Assert.True(Program.SignIn("admin"))
+        Dim tb = NewId("INSERT INTO Plan_ThongBao (Tieu_de, ID_cb_tao, Ngay_gui) VALUES (N'TB chờ tải', N'" & gobjUser.UserID & "', GETDATE())")
+        Try
+            Using main As New lorlaVia_Main(), answer As New Dialogs()
+                Dim frm = Open(Of lorlaVia_QuanLyNotification)(main)
+                Dim loaded = GetType(lorlaVia_QuanLyNotification).GetField("mLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim until As Date = Date.Now.AddSeconds(20)
+                Do Until CBool(loaded.GetValue(frm)) OrElse Date.Now > until
+                    Application.DoEvents()
+                Loop
+                For i = 1 To 10
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(20)
+                Next
+                Assert.Contains(tb, Enumerable.Range(0, frm.grvDanhSach.RowCount).Select(Function(r) CInt(frm.grvDanhSach.GetRowCellValue(r, "ID_thong_bao"))))
+                Assert.Empty(Application.OpenForms.OfType(Of DevExpress.XtraWaitForm.WaitForm)().Where(Function(f) Not f.IsDisposed))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM Plan_ThongBao WHERE ID_thong_bao = " & tb)
+        End Try
+    End Sub
 End Class

@@ -1,6 +1,6 @@
 ' Stand-in for DevExpress.XtraWaitForm (WaitForm, ProgressPanel) and DevExpress.XtraSplashScreen.SplashScreenManager,
-' written from the program's use: ShowForm shows a wait form (modeless, over its parent, on the caller's thread) while
-' the caller works; SetWaitForm* update it at once; CloseForm closes it.
+' written from the program's use: ShowForm shows a wait form (modeless, over its parent, on the parent's UI thread even
+' when a worker thread calls it) while the caller works; SetWaitForm* update it at once; CloseForm closes it from any thread.
 Imports System.ComponentModel
 
 Namespace DevExpress.XtraWaitForm
@@ -164,6 +164,11 @@ Namespace DevExpress.XtraSplashScreen
 
         ''' <summary>Shows this manager's form without blocking the caller.</summary>
         Public Sub ShowWaitForm()
+            Dim ui = If(mParent, TryCast(Form.ActiveForm, Control))
+            If ui IsNot Nothing AndAlso ui.IsHandleCreated AndAlso ui.InvokeRequired Then
+                ui.Invoke(New MethodInvoker(AddressOf ShowWaitForm))
+                Return
+            End If
             If IsSplashFormVisibleCore Then Return
             If sActive IsNot Nothing AndAlso sActive IsNot Me Then sActive.CloseWaitForm()
             Dim t = If(mFormType, GetType(DevExpress.XtraWaitForm.WaitForm))
