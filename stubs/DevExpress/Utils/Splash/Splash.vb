@@ -164,11 +164,17 @@ Namespace DevExpress.XtraSplashScreen
 
         ''' <summary>Shows this manager's form without blocking the caller.</summary>
         Public Sub ShowWaitForm()
+            ' A thread that made no control (a worker) pumps no messages: the form is shown on the parent's thread. (Mono can run a
+            ' form's Load before it records its handle's thread, so InvokeRequired alone misses a worker that Load starts.)
             Dim ui = If(mParent, TryCast(Form.ActiveForm, Control))
-            If ui IsNot Nothing AndAlso ui.IsHandleCreated AndAlso ui.InvokeRequired Then
-                ui.Invoke(New MethodInvoker(AddressOf ShowWaitForm))
-                Return
+            If ui IsNot Nothing AndAlso ui.IsHandleCreated AndAlso (ui.InvokeRequired OrElse Not TypeOf Threading.SynchronizationContext.Current Is WindowsFormsSynchronizationContext) Then
+                ui.EndInvoke(ui.BeginInvoke(New MethodInvoker(AddressOf ShowHere)))
+            Else
+                ShowHere()
             End If
+        End Sub
+
+        Private Sub ShowHere()
             If IsSplashFormVisibleCore Then Return
             If sActive IsNot Nothing AndAlso sActive IsNot Me Then sActive.CloseWaitForm()
             Dim t = If(mFormType, GetType(DevExpress.XtraWaitForm.WaitForm))
