@@ -18,7 +18,7 @@ Public Class CreditClassScreenTests
     End Function
 
     ' Opens menu 302 on the period, focuses lecture class A, answers the dialogs with act, runs job.
-    Private Shared Sub Run(act As Action(Of Form), job As Action(Of lorlaVia_LopHocPhanTinChi_DanhSach, Dictionary(Of String, Integer)), Optional button As String = "")
+    Friend Shared Sub Run(act As Action(Of Form), job As Action(Of lorlaVia_LopHocPhanTinChi_DanhSach, Dictionary(Of String, Integer)), Optional button As String = "")
         Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
         Try
             Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach), answer As New ModalForms(act, button)

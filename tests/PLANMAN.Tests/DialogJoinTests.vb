@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Xunit
 Imports ESSConnect
 Imports ESS.Bussines
@@ -65,60 +64,43 @@ Public Class DialogJoinTests
         End Try
     End Sub
 
-    Private Shared Function Clash(name As String, ParamArray args As Object()) As Object
-        Return GetType(TimetableClashTests).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
-    End Function
-
-    ' Opens menu 302 on the period that TimetableClashTests makes (subject TC-M, theory classes A and B, practice group
-    ' A1 of A), answers the dialogs with act, runs job.
-    Private Shared Sub Run302(act As Action(Of Form), job As Action(Of lorlaVia_LopHocPhanTinChi_DanhSach, Dictionary(Of String, Integer)))
-        Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
-        Try
-            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach), answer As New ModalForms(act)
-                job(frm, k)
-            End Using
-        Finally
-            Clash("Remove", k)
-        End Try
-    End Sub
-
     ' 302 theory list, "Bổ sung lớp lý thuyết": a theory class of the subject is added (next number, no theory parent)
     ' with the figures entered, and listed.
     <Fact>
     Public Sub CreditPlan_AddsATheoryClass()
-        Run302(Sub(f)
-                   Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_ThemLop)
-                   If d Is Nothing Then Return
-                   d.txtSo_sv_max.Text = "55"
-                   d.cmdAdd.PerformClick()
-               End Sub,
-               Sub(frm, k)
-                   frm.cmdAdd_LopLyThuyet.PerformClick()
-                   Dim added = Connect.SelectTable("SELECT ID_lop_tc, STT_lop, ID_lop_lt FROM PLAN_LopTinChi_TC WHERE So_sv_max = 55 AND ID_mon_tc = " & k("montc"))
-                   Assert.Equal(1, added.Rows.Count)
-                   Assert.Equal("4 0", added.Rows(0)("STT_lop") & " " & added.Rows(0)("ID_lop_lt"))
-                   Dim v = CType(frm.grvLopTinChiLT_List.DataSource, DataView)
-                   Assert.Contains(v.Cast(Of DataRowView), Function(r) CInt(r("ID_lop_tc")) = CInt(added.Rows(0)("ID_lop_tc")))
-               End Sub)
+        CreditClassScreenTests.Run(Sub(f)
+                                       Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_ThemLop)
+                                       If d Is Nothing Then Return
+                                       d.txtSo_sv_max.Text = "55"
+                                       d.cmdAdd.PerformClick()
+                                   End Sub,
+                                   Sub(frm, k)
+                                       frm.cmdAdd_LopLyThuyet.PerformClick()
+                                       Dim added = Connect.SelectTable("SELECT ID_lop_tc, STT_lop, ID_lop_lt FROM PLAN_LopTinChi_TC WHERE So_sv_max = 55 AND ID_mon_tc = " & k("montc"))
+                                       Assert.Equal(1, added.Rows.Count)
+                                       Assert.Equal("4 0", added.Rows(0)("STT_lop") & " " & added.Rows(0)("ID_lop_lt"))
+                                       Dim v = CType(frm.grvLopTinChiLT_List.DataSource, DataView)
+                                       Assert.Contains(v.Cast(Of DataRowView), Function(r) CInt(r("ID_lop_tc")) = CInt(added.Rows(0)("ID_lop_tc")))
+                                   End Sub)
     End Sub
 
     ' 302 theory list, "Thêm cặp tiết lý thuyết": the ticked theory class B (one placed session) gets the missing sessions
     ' up to the number entered, at its place.
     <Fact>
     Public Sub CreditPlan_AddsSessionsToTheTickedTheoryClass()
-        Run302(Sub(f)
-                   Dim n = TryCast(f, lorlaVia_LopHocPhan_SoCapTiet)
-                   If n Is Nothing Then Return
-                   n.txtSo_cap_tiet.Text = "3"
-                   n.Button1.PerformClick()
-               End Sub,
-               Sub(frm, k)
-                   Dim v = CType(frm.grvLopTinChiLT_List.DataSource, DataView)
-                   v.Cast(Of DataRowView).Single(Function(r) CInt(r("ID_lop_tc")) = k("B"))("Chon") = 1
-                   frm.Add_CapTiet_LT.PerformClick()
-                   Assert.Equal(3, Count("PLAN_SukiensTinChi_TC WHERE Thu = 1 AND ID_phong = " & k("phong") & " AND ID_lop_tc = " & k("B")))
-                   Assert.Equal(1, Count("PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & k("A")))
-               End Sub)
+        CreditClassScreenTests.Run(Sub(f)
+                                       Dim n = TryCast(f, lorlaVia_LopHocPhan_SoCapTiet)
+                                       If n Is Nothing Then Return
+                                       n.txtSo_cap_tiet.Text = "3"
+                                       n.Button1.PerformClick()
+                                   End Sub,
+                                   Sub(frm, k)
+                                       Dim v = CType(frm.grvLopTinChiLT_List.DataSource, DataView)
+                                       v.Cast(Of DataRowView).Single(Function(r) CInt(r("ID_lop_tc")) = k("B"))("Chon") = 1
+                                       frm.Add_CapTiet_LT.PerformClick()
+                                       Assert.Equal(3, Count("PLAN_SukiensTinChi_TC WHERE Thu = 1 AND ID_phong = " & k("phong") & " AND ID_lop_tc = " & k("B")))
+                                       Assert.Equal(1, Count("PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & k("A")))
+                                   End Sub)
     End Sub
 
     ' 302 theory list, "Xác định phạm vi của lớp": the subject's theory classes A and B are opened to the studying classes
@@ -130,28 +112,28 @@ Public Class DialogJoinTests
         Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'CN phạm vi', " & ng & ")")
         Dim he2 As Integer = 0, lop2 As Integer = 0, lop As Integer = 0, picked As Boolean = False, added As Integer() = {}
         Try
-            Run302(Sub(f)
-                       Dim d = TryCast(f, lorlaVia_PhanPhamViDangKyLop)
-                       If d Is Nothing Then Return
-                       d.EssToolBar_Full1.cmbID_he.ComboBox.SelectedValue = CInt(Connect.ExecuteScalar("SELECT ID_he FROM dmHe WHERE Ten_he = N'TC-Hệ'"))
-                       picked = d.EssToolBar_Full1.cmbID_he.ComboBox.SelectedIndex >= 0
-                       d.cmdAdd.PerformClick()
-                       added = Connect.SelectTable("SELECT ID_lop_tc FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & lop & " ORDER BY ID_lop_tc").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
-                       CType(d.grvPhamViDangKy.DataSource, DataView)(0)("Chon") = True
-                       d.cmdRemove.PerformClick()
-                   End Sub,
-                   Sub(frm, k)
-                       he2 = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ phạm vi khác')")
-                       lop2 = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, Tinh_chat) VALUES (N'PV-Lớp khác', " & he2 & ", 2099, " & cn & ", 0)")
-                       lop = k("lop")
-                       Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & lop)
-                       Connect.Execute("INSERT INTO STU_DanhSach (ID_lop, ID_sv, Trang_thai) VALUES (" & lop & ", N'PV-SV1', 0), (" & lop2 & ", N'PV-SV2', 0)")
-                       frm.cmdPhamVi.PerformClick()
-                       Assert.True(picked)
-                       Assert.Equal({k("A"), k("B")}, added)
-                       Assert.Equal(0, Count("PLAN_PhamViDangKyLop_TC WHERE ID_lop IN (" & lop & ", " & lop2 & ")"))
-                       Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop IN (" & k("lop") & ", " & lop2 & ")")
-                   End Sub)
+            CreditClassScreenTests.Run(Sub(f)
+                                           Dim d = TryCast(f, lorlaVia_PhanPhamViDangKyLop)
+                                           If d Is Nothing Then Return
+                                           d.EssToolBar_Full1.cmbID_he.ComboBox.SelectedValue = CInt(Connect.ExecuteScalar("SELECT ID_he FROM dmHe WHERE Ten_he = N'TC-Hệ'"))
+                                           picked = d.EssToolBar_Full1.cmbID_he.ComboBox.SelectedIndex >= 0
+                                           d.cmdAdd.PerformClick()
+                                           added = Connect.SelectTable("SELECT ID_lop_tc FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & lop & " ORDER BY ID_lop_tc").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray()
+                                           CType(d.grvPhamViDangKy.DataSource, DataView)(0)("Chon") = True
+                                           d.cmdRemove.PerformClick()
+                                       End Sub,
+                                       Sub(frm, k)
+                                           he2 = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ phạm vi khác')")
+                                           lop2 = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, Tinh_chat) VALUES (N'PV-Lớp khác', " & he2 & ", 2099, " & cn & ", 0)")
+                                           lop = k("lop")
+                                           Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & lop)
+                                           Connect.Execute("INSERT INTO STU_DanhSach (ID_lop, ID_sv, Trang_thai) VALUES (" & lop & ", N'PV-SV1', 0), (" & lop2 & ", N'PV-SV2', 0)")
+                                           frm.cmdPhamVi.PerformClick()
+                                           Assert.True(picked)
+                                           Assert.Equal({k("A"), k("B")}, added)
+                                           Assert.Equal(0, Count("PLAN_PhamViDangKyLop_TC WHERE ID_lop IN (" & lop & ", " & lop2 & ")"))
+                                           Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop IN (" & k("lop") & ", " & lop2 & ")")
+                                       End Sub)
         Finally
             Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv IN (N'PV-SV1', N'PV-SV2')")
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & lop2)
@@ -170,33 +152,33 @@ Public Class DialogJoinTests
         ' The dialog offers the second shift of the list.
         Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (96, N'Ca TC 1'), (97, N'Ca TC 2')")
         Try
-            Run302(Sub(f)
-                       Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_TaoLop)
-                       If d Is Nothing Then Return
-                       d.cmbID_he.SelectedValue = CInt(Connect.ExecuteScalar("SELECT ID_he FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt))
-                       d.cmbKhoa_hoc.SelectedValue = 2099
-                       d.cmbKy_thu.SelectedIndex = 0
-                       d.grvHocPhanTC.FocusedRowHandle = 0
-                       d.grvHocPhanTC.SelectRow(0)
-                       d.txtSo_lop_tc.Text = "1"
-                       d.txtSo_nhom.Text = "0"
-                       d.cmdAdd.PerformClick()
-                   End Sub,
-                   Sub(frm, k)
-                       dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, Khoa_hoc) VALUES (" & k("he") & ", 2099)")
-                       Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh, Ly_thuyet, Thuc_hanh, He_so) VALUES (" & dt & ", " & mon & ", 1, 2, 30, 0, 1)")
-                       frm.Them_HocPhan.PerformClick()
-                       Dim montc = Connect.SelectTable("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & k("ky") & " AND ID_mon = " & mon)
-                       Assert.Equal(1, montc.Rows.Count)
-                       Dim id = CInt(montc.Rows(0)(0))
-                       Assert.Equal(1, Count("PLAN_PhamViDangKy_TC WHERE ID_he = " & k("he") & " AND ID_mon_tc = " & id))
-                       Assert.Equal(1, Count("PLAN_LopTinChi_TC WHERE ID_lop_lt = 0 AND ID_mon_tc = " & id))
-                       Assert.Contains(CType(frm.grvHocPhanTC.DataSource, DataView).Cast(Of DataRowView), Function(r) CInt(r("ID_mon_tc")) = id)
-                       Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & id & ")")
-                       Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & id)
-                       Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & id)
-                       Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & id)
-                   End Sub)
+            CreditClassScreenTests.Run(Sub(f)
+                                           Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_TaoLop)
+                                           If d Is Nothing Then Return
+                                           d.cmbID_he.SelectedValue = CInt(Connect.ExecuteScalar("SELECT ID_he FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt))
+                                           d.cmbKhoa_hoc.SelectedValue = 2099
+                                           d.cmbKy_thu.SelectedIndex = 0
+                                           d.grvHocPhanTC.FocusedRowHandle = 0
+                                           d.grvHocPhanTC.SelectRow(0)
+                                           d.txtSo_lop_tc.Text = "1"
+                                           d.txtSo_nhom.Text = "0"
+                                           d.cmdAdd.PerformClick()
+                                       End Sub,
+                                       Sub(frm, k)
+                                           dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, Khoa_hoc) VALUES (" & k("he") & ", 2099)")
+                                           Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh, Ly_thuyet, Thuc_hanh, He_so) VALUES (" & dt & ", " & mon & ", 1, 2, 30, 0, 1)")
+                                           frm.Them_HocPhan.PerformClick()
+                                           Dim montc = Connect.SelectTable("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & k("ky") & " AND ID_mon = " & mon)
+                                           Assert.Equal(1, montc.Rows.Count)
+                                           Dim id = CInt(montc.Rows(0)(0))
+                                           Assert.Equal(1, Count("PLAN_PhamViDangKy_TC WHERE ID_he = " & k("he") & " AND ID_mon_tc = " & id))
+                                           Assert.Equal(1, Count("PLAN_LopTinChi_TC WHERE ID_lop_lt = 0 AND ID_mon_tc = " & id))
+                                           Assert.Contains(CType(frm.grvHocPhanTC.DataSource, DataView).Cast(Of DataRowView), Function(r) CInt(r("ID_mon_tc")) = id)
+                                           Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & id & ")")
+                                           Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & id)
+                                           Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & id)
+                                           Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & id)
+                                       End Sub)
         Finally
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & dt)
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)

@@ -15,62 +15,63 @@ Public Class SlipTests
         Return GetType(TimetableClashTests).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
     End Function
 
-    ' Menu 302 on TimetableClashTests' period: lecture class B's session has a lecturer; its Max is edited in the grid
-    ' (the session is stored again with its lecturer), then the classes are updated.
-    <Fact>
-    Public Sub LopHocPhanTinChi_EditingAClassWhoseSessionHasALecturer_KeepsHimAndUpdatesTheClass()
+    ' Menu 302 on TimetableClashTests' period whose session sk has a new lecturer (code maCb, name hoTen): runs job with the
+    ' screen, its OK answerer, the period's ids and the lecturer's id, then removes them.
+    Private Shared Sub WithLecturer(sk As String, maCb As String, hoTen As String, job As Action(Of lorlaVia_LopHocPhanTinChi_DanhSach, Dialogs, Dictionary(Of String, Integer), String))
         Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
         Dim gv = Guid.NewGuid().ToString()
-        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'SL-GV1', N'Giảng viên lớp B', 1)")
-        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & gv & "' WHERE ID = " & k("skB"))
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'" & maCb & "', N'" & hoTen & "', 1)")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & gv & "' WHERE ID = " & k(sk))
         Try
             Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach), answer As New Dialogs("OK")
-                Dim v = frm.grvLopTinChiLT_List
-                Assert.Equal(CObj(gv), v.GetRowCellValue(1, "ID_cb"))
-                v.FocusedRowHandle = 1
-                v.SelectRow(1)
-                v.SetRowCellValue(1, frm.colSo_sv_max, 45)
-                frm.cmdCapNhat_LopTinCHi.PerformClick()
-                Assert.Contains(answer.Seen, Function(s) s.Contains("Cập nhật thành công"))
+                job(frm, answer, k, gv)
             End Using
-            Assert.Equal(45, CInt(Connect.ExecuteScalar("SELECT So_sv_max FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("B"))))
-            Assert.Equal(CObj(gv), Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skB")))
         Finally
             Clash("Remove", k)
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
         End Try
     End Sub
 
+    ' Lecture class B's session has a lecturer; its Max is edited in the grid (the session is stored again with its
+    ' lecturer), then the classes are updated.
+    <Fact>
+    Public Sub LopHocPhanTinChi_EditingAClassWhoseSessionHasALecturer_KeepsHimAndUpdatesTheClass()
+        WithLecturer("skB", "SL-GV1", "Giảng viên lớp B",
+                     Sub(frm, answer, k, gv)
+                         Dim v = frm.grvLopTinChiLT_List
+                         Assert.Equal(CObj(gv), v.GetRowCellValue(1, "ID_cb"))
+                         v.FocusedRowHandle = 1
+                         v.SelectRow(1)
+                         v.SetRowCellValue(1, frm.colSo_sv_max, 45)
+                         frm.cmdCapNhat_LopTinCHi.PerformClick()
+                         Assert.Contains(answer.Seen, Function(s) s.Contains("Cập nhật thành công"))
+                         Assert.Equal(45, CInt(Connect.ExecuteScalar("SELECT So_sv_max FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("B"))))
+                         Assert.Equal(CObj(gv), Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skB")))
+                     End Sub)
+    End Sub
+
     ' The same on the practice grid: practice class A1's session has a lecturer; its Max and its day are edited (the
     ' session is stored again with its lecturer), then the classes are updated.
     <Fact>
     Public Sub LopHocPhanTinChi_EditingAPracticeClassWhoseSessionHasALecturer_KeepsHimAndUpdatesTheClass()
-        Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
-        Dim gv = Guid.NewGuid().ToString()
-        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'SL-GV4', N'Giảng viên lớp A1', 1)")
-        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & gv & "' WHERE ID = " & k("skA1"))
-        Try
-            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach), answer As New Dialogs("OK")
-                frm.grvLopTinChiLT_List.FocusedRowHandle = 0
-                frm.grvLopTinChiLT_List.SelectRow(0)
-                Dim v = frm.grvLopTinChiTH_List
-                Assert.Equal(CObj(gv), v.GetRowCellValue(0, "ID_cb"))
-                v.FocusedRowHandle = 0
-                v.FocusedColumn = frm.colSo_sv_max1
-                v.SetRowCellValue(0, frm.colSo_sv_max1, 25)
-                v.FocusedColumn = frm.colThu1
-                v.SetRowCellValue(0, frm.colThu1, 4)
-                frm.cmdCapNhat_LopTinCHi.PerformClick()
-                Assert.Contains(answer.Seen, Function(s) s.Contains("Cập nhật thành công"))
-            End Using
-            Assert.Equal(25, CInt(Connect.ExecuteScalar("SELECT So_sv_max FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("A1"))))
-            Dim row = Connect.SelectTable("SELECT Thu, ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1")).Rows(0)
-            Assert.Equal(2, CInt(row("Thu")))
-            Assert.Equal(CObj(gv), row("ID_cb"))
-        Finally
-            Clash("Remove", k)
-            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
-        End Try
+        WithLecturer("skA1", "SL-GV4", "Giảng viên lớp A1",
+                     Sub(frm, answer, k, gv)
+                         frm.grvLopTinChiLT_List.FocusedRowHandle = 0
+                         frm.grvLopTinChiLT_List.SelectRow(0)
+                         Dim v = frm.grvLopTinChiTH_List
+                         Assert.Equal(CObj(gv), v.GetRowCellValue(0, "ID_cb"))
+                         v.FocusedRowHandle = 0
+                         v.FocusedColumn = frm.colSo_sv_max1
+                         v.SetRowCellValue(0, frm.colSo_sv_max1, 25)
+                         v.FocusedColumn = frm.colThu1
+                         v.SetRowCellValue(0, frm.colThu1, 4)
+                         frm.cmdCapNhat_LopTinCHi.PerformClick()
+                         Assert.Contains(answer.Seen, Function(s) s.Contains("Cập nhật thành công"))
+                         Assert.Equal(25, CInt(Connect.ExecuteScalar("SELECT So_sv_max FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & k("A1"))))
+                         Dim row = Connect.SelectTable("SELECT Thu, ID_cb FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1")).Rows(0)
+                         Assert.Equal(2, CInt(row("Thu")))
+                         Assert.Equal(CObj(gv), row("ID_cb"))
+                     End Sub)
     End Sub
 
     ' Menu 227: "Cập nhật" of a session keeps its lecturer.
