@@ -9,7 +9,7 @@ Public Class ClassOpeningTests
     ' The timetable fixture (term 1 of 2031: weeks 1-2, system TKB, class TKB-L1) with its credit class TKB-TC.1, and a
     ' training programme of that system teaching the class's subject (2 credits, 30 periods); returns plan ids, credit
     ' class ids and the programme.
-    Private Shared Function Make() As Integer()()
+    Friend Shared Function Make() As Integer()()
         Dim ids = TimetableGridTests.MakePlan(2031)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
         Dim cn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành mở lớp') SELECT @@IDENTITY"))
@@ -31,7 +31,7 @@ Public Class ClassOpeningTests
     End Sub
 
     ' Removes the fixture and every subject offer, class and session the jobs added to its period.
-    Private Shared Sub Drop(d As Integer()())
+    Friend Shared Sub Drop(d As Integer()())
         Shown.ForEach(Sub(f) f.Dispose())
         Shown.Clear()
         Dim ky = d(1)(0)
@@ -57,7 +57,7 @@ Public Class ClassOpeningTests
     End Sub
 
     ' The screen on the fixture's period, its credit class focused (and ticked when asked).
-    Private Shared Function Open(d As Integer()(), Optional tick As Boolean = True) As frmMoLopVaPhanPhong
+    Friend Shared Function Open(d As Integer()(), Optional tick As Boolean = True) As frmMoLopVaPhanPhong
         Assert.True(Program.SignIn("admin"))
         Dim frm As New frmMoLopVaPhanPhong()
         frm.Show()

@@ -11,14 +11,6 @@ Public Class LibraryResultTests
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
-    Private Shared Function Clash(name As String, ParamArray args As Object()) As Object
-        Return GetType(TimetableClashTests).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
-    End Function
-
-    Private Shared Function Opening(name As String, ParamArray args As Object()) As Object
-        Return GetType(ClassOpeningTests).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
-    End Function
-
     ' ---- 603 frmImportMonHoc: a new subject keeps its second exam form and its study-guide periods.
     <Fact>
     Public Sub ImportMonHoc_StoresANewSubjectsSecondExamFormAndStudyGuide()
@@ -108,9 +100,9 @@ Public Class LibraryResultTests
     ' named after it, and listed among its practice groups.
     <Fact>
     Public Sub LopHocPhanTinChi_AddedPracticeGroupIsAPracticeClassOfTheLectureClass()
-        Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
+        Dim k = TimetableClashTests.MakePeriod()
         Try
-            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach),
+            Using frm = TimetableClashTests.OpenPeriod(),
                   answer As New ModalForms(Sub(f)
                                                Dim th = TryCast(f, lorlaVia_LopHocPhanTinChi_ThemLopTH)
                                                If th Is Nothing Then Return
@@ -129,23 +121,23 @@ Public Class LibraryResultTests
                 Assert.Equal({"1", "2"}, Enumerable.Range(0, th.RowCount).Select(Function(h) CStr(th.GetRowCellValue(h, "STT_lop"))).OrderBy(Function(x) x))
             End Using
         Finally
-            Clash("Remove", k)
+            TimetableClashTests.Remove(k)
         End Try
     End Sub
 
     ' ---- 302 lorlaVia_LopHocPhanTinChi_DanhSach: the room look-up of the lecture and practice class grids shows the room's name.
     <Fact>
     Public Sub LopHocPhanTinChi_RoomLookUpShowsTheRoomsName()
-        Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
+        Dim k = TimetableClashTests.MakePeriod()
         Try
-            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach)
+            Using frm = TimetableClashTests.OpenPeriod()
                 Assert.Equal("TC-P1", frm.grvLopTinChiLT_List.GetRowCellDisplayText(1, frm.colID_phong))
                 frm.grvLopTinChiLT_List.FocusedRowHandle = 0
                 frm.grvLopTinChiLT_List.SelectRow(0)
                 Assert.Equal("TC-P1", frm.grvLopTinChiTH_List.GetRowCellDisplayText(0, frm.colID_phong1))
             End Using
         Finally
-            Clash("Remove", k)
+            TimetableClashTests.Remove(k)
         End Try
     End Sub
 
@@ -153,9 +145,9 @@ Public Class LibraryResultTests
     ' in the list's own font (Times New Roman 12), Vietnamese marks included.
     <Fact>
     Public Sub LopHocPhanTinChi_SubjectListDrawsTheSubjectsName()
-        Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
+        Dim k = TimetableClashTests.MakePeriod()
         Try
-            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach)
+            Using frm = TimetableClashTests.OpenPeriod()
                 Dim grid = frm.grcHocPhanTC.Controls.OfType(Of DataGridView)().Single()
                 Dim col = grid.Columns.Cast(Of DataGridViewColumn)().Single(Function(c) c.HeaderText = "Tên học phần").Index
                 Dim row = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells(col).FormattedValue) = "TC Mạng máy tính").Index
@@ -170,7 +162,7 @@ Public Class LibraryResultTests
                 End Using
             End Using
         Finally
-            Clash("Remove", k)
+            TimetableClashTests.Remove(k)
         End Try
     End Sub
 
@@ -178,13 +170,13 @@ Public Class LibraryResultTests
     ' term show their exercise and discussion periods ("Bài tập", "Thảo luận").
     <Fact>
     Public Sub LopHocPhanTinChi_AddSubjectListShowsTheProgrammesExerciseAndDiscussionPeriods()
-        Dim k = CType(Clash("MakePeriod"), Dictionary(Of String, Integer))
+        Dim k = TimetableClashTests.MakePeriod()
         Dim dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, Khoa_hoc) VALUES (" & k("he") & ", 2099)")
         Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh, Ly_thuyet, Thuc_hanh, Bai_tap, Bai_tap_lon, He_so) VALUES (" & dt & ", " & k("mon") & ", 1, 3, 30, 0, 8, 7, 1)")
         Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (81, N'Ca LR sáng'), (82, N'Ca LR chiều')")
         Dim shown As String = ""
         Try
-            Using frm = CType(Clash("OpenPeriod"), lorlaVia_LopHocPhanTinChi_DanhSach),
+            Using frm = TimetableClashTests.OpenPeriod(),
                   answer As New ModalForms(Sub(f)
                                                Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_TaoLop)
                                                If d Is Nothing Then Return
@@ -199,7 +191,7 @@ Public Class LibraryResultTests
             Connect.Execute("DELETE FROM dmCaHoc WHERE Ca IN (81, 82)")
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & dt)
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
-            Clash("Remove", k)
+            TimetableClashTests.Remove(k)
         End Try
     End Sub
 
@@ -234,7 +226,7 @@ Public Class LibraryResultTests
     ' sheet's class is stored as the lecture class the import makes.
     <Fact>
     Public Sub ThemLopTinChiVALLALIN_ImportedClassIsStoredAsALectureClass()
-        Dim d = CType(Opening("Make"), Integer()())
+        Dim d = ClassOpeningTests.Make()
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh, Ly_thuyet, Thuc_hanh) VALUES (N'LR-NHAP', N'Môn LR nhập', 2, 30, 0)")
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "lr_tkb_" & Guid.NewGuid().ToString("N") & ".xlsx")
         Using pkg As New ExcelPackage(New IO.FileInfo(file))
@@ -244,21 +236,20 @@ Public Class LibraryResultTests
             pkg.Save()
         End Using
         Try
-            Dim sheet = GetType(TermAndImportTests).GetMethod("Import", BindingFlags.NonPublic Or BindingFlags.Static)
             Using answer As New TimetableGridTests.Modals(Function(f)
                                                               Dim dlg = TryCast(f, lorlaVia_ThemLopTinChiVALLALIN)
-                                                              If dlg Is Nothing Then Return CBool(sheet.Invoke(Nothing, {f, file}))
+                                                              If dlg Is Nothing Then Return TermAndImportTests.Import(f, file)
                                                               dlg.btnImportTkbBELTAREX.PerformClick()
                                                               Return False
                                                           End Function),
-                  frm = CType(Opening("Open", d, False), frmMoLopVaPhanPhong)
+                  frm = ClassOpeningTests.Open(d, False)
                 frm.btnTaoLopTinChiPhiChinhQuy.PerformClick()
                 Assert.Contains(answer.Seen, Function(x) x.Contains("Thành công"))
             End Using
             Dim stored = Connect.SelectTable("SELECT l.isThuc_hanh FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp = N'LR-NHAP 1'")
             Assert.Equal({"False"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r(0))))
         Finally
-            Opening("Drop", New Object() {d})
+            ClassOpeningTests.Drop(d)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
             IO.File.Delete(file)
         End Try

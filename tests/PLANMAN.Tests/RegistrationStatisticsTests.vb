@@ -14,13 +14,12 @@ Public Class RegistrationStatisticsTests
 
     ''' <summary>StatisticsTests' registration data (a class of two students TK1, TK2; TK1 registered, TK2 cancelled) around the body.</summary>
     Private Shared Sub WithRegistrations(body As Action(Of Integer()))
-        Dim helper = Function(name As String) GetType(StatisticsTests).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        Dim ids = CType(helper("NewRegistrations").Invoke(Nothing, Nothing), Integer())
+        Dim ids = StatisticsTests.NewRegistrations()
         Try
             Assert.True(Program.SignIn("admin"))
             body(ids)
         Finally
-            helper("DeleteRegistrations").Invoke(Nothing, {ids})
+            StatisticsTests.DeleteRegistrations(ids)
         End Try
     End Sub
 
@@ -232,20 +231,6 @@ Public Class RegistrationStatisticsTests
 
     ' ---- 202 lorlaVia_ThoiKhoaBieuMain ----
 
-    ''' <summary>The timetable screen with the period of credit class tc opened.</summary>
-    Private Shared Sub OpenPeriod(frm As lorlaVia_ThoiKhoaBieuMain, tc As Integer())
-        frm.Show()
-        Using answer As New TimetableGridTests.Modals(Function(f)
-                                                          Dim o = TryCast(f, lorlaVia_MoHocKyDangKy)
-                                                          If o Is Nothing Then Return False
-                                                          o.cmbHoc_ky.SelectedIndex = 0 : o.cmbNam_hoc.SelectedValue = 2030
-                                                          o.cmbKy_dang_ky.SelectedValue = tc(0) : o.cmdOpen.PerformClick()
-                                                          Return True
-                                                      End Function)
-            frm.cmdMo.PerformClick()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub ThoiKhoaBieuMain_XepThuCong_ShowsEachClassesSessionsInItsPeriods_AndDeleteUnplacesThem()
         Dim ids = TimetableGridTests.MakePlan(2030)
@@ -255,9 +240,7 @@ Public Class RegistrationStatisticsTests
         Dim keyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim click = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_ThoiKhoaBieuMain()
-                OpenPeriod(frm, tc)
+            Using frm = TimetableReportTests.OpenPeriod(tc(0))
                 Dim shown As String = Nothing
                 Using answer As New TimetableGridTests.Modals(Function(f)
                                                                   Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieu)
@@ -302,9 +285,7 @@ Public Class RegistrationStatisticsTests
             Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & tc(3) & ", -1, -1, " & n & ", 1, 2, 2030, 2030, 0, '2030-09-03', '2030-09-16')")
         Next
         Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_ThoiKhoaBieuMain()
-                OpenPeriod(frm, tc)
+            Using frm = TimetableReportTests.OpenPeriod(tc(0))
                 Using answer As New Dialogs()
                     frm.XếpThờiKhóaBiểuLớpTínChỉTựĐộngToolStripMenuItem.PerformClick()
                 End Using

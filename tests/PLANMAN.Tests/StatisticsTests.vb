@@ -14,7 +14,7 @@ Public Class StatisticsTests
     End Function
 
     ''' <summary>The registration data; returns {period, subject, subject offer, credit class, class, faculty, programme, major}.</summary>
-    Private Shared Function NewRegistrations() As Integer()
+    Friend Shared Function NewRegistrations() As Integer()
         Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa thống kê')")
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ thống kê')")
         Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành thống kê', 0)")
@@ -32,7 +32,7 @@ Public Class StatisticsTests
         Return {ky, idMon, idMonTc, idLopTc, idLop, idKhoa, idHe, idCn}
     End Function
 
-    Private Shared Sub DeleteRegistrations(ids As Integer())
+    Friend Shared Sub DeleteRegistrations(ids As Integer())
         Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & ids(3))
         Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & ids(4))
         Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv IN (N'TK1', N'TK2')")

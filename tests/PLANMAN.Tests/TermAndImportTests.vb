@@ -37,7 +37,7 @@ Public Class TermAndImportTests
 
     ' Answers the import dialogs: picks the file, imports its rows (updating the sessions it names, adding the others),
     ' closes the dialog; other dialogs are closed.
-    Private Shared Function Import(f As Form, file As String) As Boolean
+    Friend Shared Function Import(f As Form, file As String) As Boolean
         Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
         Dim press = Sub(text As String) all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
         Dim sheet = TryCast(f, frmImport), choice = TryCast(f, lorlaVia_LuaChonPhuongAnUpdateLich)

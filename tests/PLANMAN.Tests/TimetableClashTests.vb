@@ -12,7 +12,7 @@ Public Class TimetableClashTests
 
     ' A period (Nam_hoc 2099-2100, the newest, so the chooser offers it first) with one subject and its scope, a room,
     ' a lecture class A with a practice group A1 and a lecture class B; B meets Thứ 3 periods 1-3 in the room, A1 Thứ 5.
-    Private Shared Function MakePeriod() As Dictionary(Of String, Integer)
+    Friend Shared Function MakePeriod() As Dictionary(Of String, Integer)
         Dim k As New Dictionary(Of String, Integer)
         k("he") = Id("INSERT INTO dmHe (Ten_he) VALUES (N'TC-Hệ')")
         k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Tinh_chat) VALUES (N'TC-Lớp', " & k("he") & ", 2099, 0)")
@@ -32,7 +32,7 @@ Public Class TimetableClashTests
         Return k
     End Function
 
-    Private Shared Sub Remove(k As Dictionary(Of String, Integer))
+    Friend Shared Sub Remove(k As Dictionary(Of String, Integer))
         Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc") & ")")
         Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc"))
         Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & k("montc"))
@@ -45,7 +45,7 @@ Public Class TimetableClashTests
     End Sub
 
     ' Opens the screen on the period (menu "Mở kế hoạch kỳ") and focuses its one subject.
-    Private Shared Function OpenPeriod() As lorlaVia_LopHocPhanTinChi_DanhSach
+    Friend Shared Function OpenPeriod() As lorlaVia_LopHocPhanTinChi_DanhSach
         Assert.True(Program.SignIn("admin"))
         Dim frm As New lorlaVia_LopHocPhanTinChi_DanhSach()
         frm.Show()

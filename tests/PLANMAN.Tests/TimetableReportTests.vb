@@ -284,7 +284,7 @@ Public Class TimetableReportTests
     End Sub
 
     ' Opens the timetable by period (menu 202) on registration period ky of term 1, 2030-2031.
-    Private Shared Function OpenPeriod(ky As Integer) As lorlaVia_ThoiKhoaBieuMain
+    Friend Shared Function OpenPeriod(ky As Integer) As lorlaVia_ThoiKhoaBieuMain
         Assert.True(Program.SignIn("admin"))
         Dim frm As New lorlaVia_ThoiKhoaBieuMain()
         frm.Show()
