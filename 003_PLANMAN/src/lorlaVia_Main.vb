@@ -72,7 +72,6 @@ Public Class lorlaVia_Main
         {"Thi", "405", "Kế hoạch thi: phân lớp tín chỉ theo đợt", "lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi", ""},
         {"Thi", "406", "Kế hoạch thi: thiết lập nhóm thi", "lorlaVia_KeHoachThi_ThietLapNhomThi", ""},
         {"Thi", "407", "Kế hoạch thi: tổng hợp", "lorlaVia_KeHoachThi_TongHop", ""},
-        {"Thi", "408", "Sắp xếp tổ chức thi", "lorlaVia_SapXep_ToChucThi", ""},
         {"Thi", "409", "Chọn phòng thi", "lorlaVia_ToChucThiChonPhong", ""},
         {"Thi", "410", "Đóng túi bài thi", "lorlaVia_ToChucThiDongTui", ""},
         {"Thi", "411", "Gán cán bộ coi thi dự kiến", "lorlaVia_GanCanBoCoiThiDuKien", ""},

@@ -24,7 +24,7 @@ Public Class MenuTests
             timer.Start()
             main.Show()
             Dim entries = main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)).Where(Function(i) i.Tag IsNot Nothing).ToList()
-            Assert.Equal(107, entries.Count)
+            Assert.Equal(106, entries.Count)
             For Each entry In entries
                 said.Clear()
                 main.OpenScreen(CInt(entry.Tag))
