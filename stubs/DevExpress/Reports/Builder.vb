@@ -586,7 +586,8 @@ Namespace DevExpress.XtraReports.UI
         End Sub
 
         Public Sub Finish()
-            FinishPage()
+            ' A page break at the end of the last band opens no page of its own: a last page with nothing in its body is dropped.
+            If Pages.Count > 1 AndAlso y <= bodyTop + 0.01 Then Pages.RemoveAt(Pages.Count - 1) Else FinishPage()
             For i = 0 To Pages.Count - 1
                 Pages(i).Number = i + 1
                 Pages(i).Total = Pages.Count
