@@ -482,6 +482,7 @@ Namespace DevExpress.XtraReports.UI
             Dim size = rep.PageSizeF
             page = New Page With {.PageSize = size, .Dpi = rep.RootDpi, .Landscape = rep.Landscape, .Margins = rep.Margins}
             Pages.Add(page)
+            breakPage = False
             PageRows.Clear()
             ResetMerge()
             y = rep.Margins.Top
@@ -556,7 +557,7 @@ Namespace DevExpress.XtraReports.UI
             Dim pieceTop As Single = 0
             For Each br In breaks
                 PlacePiece(o, pieceTop, br)
-                If Not (br <= 0.01 AndAlso y <= bodyTop + 0.01) Then NewPage()
+                If Not (br <= 0.01 AndAlso y <= bodyTop + 0.01) Then NewPage() : breakPage = True
                 pieceTop = br
             Next
             PlacePiece(o, pieceTop, o.Height)
@@ -576,6 +577,7 @@ Namespace DevExpress.XtraReports.UI
                 For Each b In o.Bricks
                     If b.Rect.Top >= top - 0.01 AndAlso (b.Rect.Top < chunkEnd - 0.01 OrElse (isLast AndAlso b.Rect.Top <= chunkEnd + 0.01)) Then
                         AddBrick(page.Bricks, b.Offset(rep.Margins.Left, y - top))
+                        breakPage = False
                     End If
                 Next
                 y += chunkEnd - top
@@ -585,8 +587,12 @@ Namespace DevExpress.XtraReports.UI
             Loop
         End Sub
 
+        ''' <summary>The page was begun by a page break and nothing has been printed on it since.</summary>
+        Private breakPage As Boolean
+
+        ''' <summary>Ends the last page; a page that a page break began and nothing followed is dropped.</summary>
         Public Sub Finish()
-            FinishPage()
+            If breakPage AndAlso Pages.Count > 1 Then Pages.RemoveAt(Pages.Count - 1) Else FinishPage()
             For i = 0 To Pages.Count - 1
                 Pages(i).Number = i + 1
                 Pages(i).Total = Pages.Count
