@@ -1,0 +1,93 @@
+Imports Xunit
+Imports DevExpress.XtraReports.UI
+Imports PLANMAN
+
+' The reports whose designers take the place, size and text of their controls from their .resx, built with what their
+' screens hand them: no two shown controls of a band or container lie over each other, none is left without a size or
+' beyond the page's width, a subreport is as wide as its report's page, and each header, title and fixed label has a
+' text or is bound to data (cells of a detail row may stay blank, as may the cells under a cell that spans rows).
+<Collection("Program")>
+Public Class ReportLayoutTests
+    <Fact>
+    Public Sub ResxLaidOutReports_KeepTheirControlsApartAndTheirHeadersNamed()
+        ' The report titles and signers of a school that has set them (the one report that reads them in its constructor).
+        Dim keep = {gTieu_de_ten_bo, gTieu_de_ten_truong, gTieu_de_noi_ky, gTieu_de_chuc_danh1, gTieu_de_chuc_danh2, gTieu_de_nguoi_ky1, gTieu_de_nguoi_ky2}
+        gTieu_de_ten_bo = "BỘ GIÁO DỤC VÀ ĐÀO TẠO" : gTieu_de_ten_truong = "TRƯỜNG THỬ" : gTieu_de_noi_ky = "Hà Nội"
+        gTieu_de_chuc_danh1 = "NGƯỜI LẬP BẢNG" : gTieu_de_chuc_danh2 = "TRƯỞNG PHÒNG" : gTieu_de_nguoi_ky1 = "Người Lập" : gTieu_de_nguoi_ky2 = "Người Duyệt"
+        Try
+            CheckAll()
+        Finally
+            gTieu_de_ten_bo = keep(0) : gTieu_de_ten_truong = keep(1) : gTieu_de_noi_ky = keep(2)
+            gTieu_de_chuc_danh1 = keep(3) : gTieu_de_chuc_danh2 = keep(4) : gTieu_de_nguoi_ky1 = keep(5) : gTieu_de_nguoi_ky2 = keep(6)
+        End Try
+    End Sub
+
+    Private Shared Sub CheckAll()
+        Dim t = Function() New DataTable()
+        Dim d = Function() New Dictionary(Of String, DataTable)()
+        Dim bienBan As New rptBienBanXacNhanCanBoCoiThi()
+        bienBan.Binding(t())
+        Dim duThi As New rptDanhSachDuThiKetThucHocPhan()
+        duThi.Binding(t())
+        Dim phanCong As New rptVELVORIA_BangPhanCongCanBoCoiThi()
+        phanCong.Binding(t())
+        Dim rounds = t()
+        rounds.Columns.Add("Hoc_ky", GetType(Integer))
+        Dim reports As XtraReport() = {
+            New rptBELTAREX_LichThiTheoLopTinChi(t(), "", ""), bienBan, New rptBienBanXacNhanCanBoCoiThi_MainReport(t(), d()),
+            duThi, New rptDanhSachDuThiKetThucHocPhan_MainReport(t(), d()), New rptDanhSachPhongThiKemDiemThanhPhan_MainReport(t(), d(), d()),
+            New rptKetQuaThiLai_MainReport(t(), d()), New rptKetQuaThiLan1(t()), New rptKetQuaThiLan2_MainReport(t(), d()),
+            New rptPriteLixLichThiKetThucHocPhan(t()), New rptVELVORIA_BangTongHopGioThi(t(), rounds),
+            New rptThongKeSoLuongCaThiCanBoCoiThi_PRITELIX(t(), t()), New rptThongKeSoLuongThi_PRITELIX(t(), t()),
+            phanCong, New rptVELVORIA_BangPhanCongCanBoCoiThi_MainReport(t(), d()),
+            New rptVELVORIA_BienBanGiamSatLamDeKetThucHocPhan(t()), New rptVELVORIA_DanhSachCanBoCoiThiKyTenGiamSat(t()),
+            New rptVELVORIA_LichThiKetThucHocPhanPhongMay(t()), New rptVELVORIA_DanhSachCamThi(t()),
+            New rptVELVORIA_DanhSachCanBoCoiThiDuKien(t()), New rptVELVORIA_DanhSachSinhVienDuThiKetThucHocPhan_MainReport(t(), d()),
+            New rptVELVORIA_DanhSachSinhVienThiLai_MainReport(t(), d()), New rptVELVORIA_LichThiKetThucHocPhan(t())}
+        Dim faults As New List(Of String)
+        For Each r In reports
+            Dim width = r.PageWidth - r.Margins.Left - r.Margins.Right
+            For Each band In r.Bands
+                Check(r.GetType().Name & "." & band.Name, band, width, faults)
+            Next
+        Next
+        Assert.True(faults.Count = 0, String.Join(vbLf, faults))
+    End Sub
+
+    ''' <summary>Adds the faults of the shown controls of a band or container (and of the cells of its tables) to the list.</summary>
+    Private Shared Sub Check(where As String, container As XRControl, width As Single, faults As List(Of String))
+        Dim shown = container.Controls.Cast(Of XRControl)().Where(Function(c) c.Visible AndAlso Not TypeOf c Is XRPageBreak).ToList()
+        For i = 0 To shown.Count - 1
+            Dim c = shown(i)
+            If c.WidthF <= 0 OrElse c.HeightF <= 0 Then faults.Add(where & ": " & c.Name & " has no size")
+            If TypeOf container Is Band AndAlso c.RightF > width + 1 Then faults.Add(where & ": " & c.Name & " reaches past the page's width " & width)
+            Dim inner = TryCast(c, XRSubreport)?.ReportSource
+            If inner IsNot Nothing AndAlso c.WidthF + 1 < inner.PageWidth - inner.Margins.Left - inner.Margins.Right Then faults.Add(where & ": subreport " & c.Name & " is narrower than its report's page")
+            For j = i + 1 To shown.Count - 1
+                Dim o = RectangleF.Intersect(c.BoundsF, shown(j).BoundsF)
+                If o.Width > 1 AndAlso o.Height > 1 Then faults.Add(where & ": " & c.Name & " lies over " & shown(j).Name)
+            Next
+            If TypeOf c Is XRTable Then
+                Dim rows = CType(c, XRTable).Rows.Where(Function(r) r.Visible).ToList()
+                For Each row In rows
+                    For Each cell In row.Cells.Where(Function(x) x.Visible)
+                        If cell.WidthF <= 0 OrElse cell.HeightF <= 0 Then faults.Add(where & ": cell " & cell.Name & " has no size")
+                        Dim spanned = rows.Take(rows.IndexOf(row)).Any(Function(above) above.Cells.Any(Function(a) a.RowSpan > rows.IndexOf(row) - rows.IndexOf(above) AndAlso
+                                          a.LocationF.X <= cell.LocationF.X + 0.5 AndAlso a.LocationF.X + a.WidthF >= cell.LocationF.X + cell.WidthF - 0.5))
+                        If Not spanned AndAlso Not TypeOf container Is DetailBand AndAlso Not HasText(cell) Then faults.Add(where & ": header cell " & cell.Name & " has no text")
+                        Check(where, cell, width, faults)
+                    Next
+                Next
+            ElseIf TypeOf c Is XRLabel AndAlso Not TypeOf c Is XRPageInfo AndAlso Not HasText(c) Then
+                faults.Add(where & ": label " & c.Name & " has no text")
+            End If
+            Check(where, c, width, faults)
+        Next
+    End Sub
+
+    ''' <summary>A text of its own, a binding of its text to data, or a running summary that numbers the rows.</summary>
+    Private Shared Function HasText(c As XRControl) As Boolean
+        Return Trim(c.Text) <> "" OrElse c.DataBindings.Count > 0 OrElse c.ExpressionBindings.Any(Function(e) e.PropertyName = "Text") OrElse
+            (c.Summary IsNot Nothing AndAlso c.Summary.Running <> SummaryRunning.None)
+    End Function
+End Class
