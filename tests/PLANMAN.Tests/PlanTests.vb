@@ -102,6 +102,36 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' Grouped by class, each group row sums its own class's periods of each week (a class without periods: 0).
+    <Fact>
+    Public Sub KeHoachMonChiTiet_GroupRowsSumTheirOwnClassesWeeks()
+        Const namHoc As String = "2014-2015"
+        Dim plan = NewTermPlan(namHoc)
+        Dim lops = {"GT-LOP1", "GT-LOP2"}.Select(Function(l) NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'" & l & "', 14, 0)")).ToArray()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GT-M1', N'Môn tổng tuần')")
+        Dim kms = {lops(0), lops(0), lops(1)}.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30, 0)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & kms(0) & ", " & plan(1) & ", 4), (" & kms(1) & ", " & plan(1) & ", 1), (" & kms(1) & ", " & plan(2) & ", 3)")
+        Dim groupText = GetType(DevExpress.XtraGrid.Views.Base.ColumnView).GetMethod("GroupText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), rows As String()
+            Using frm = OpenTermPlan(namHoc, seen)
+                Dim view = frm.grvDanhSach
+                rows = Enumerable.Range(0, view.RowCount).Select(Function(i) view.GetVisibleRowHandle(i)).Where(Function(h) view.IsGroupRow(h)).Select(Function(h) CStr(groupText.Invoke(view, {h}))).ToArray()
+            End Using
+            ' (the week columns' sums come last)
+            Assert.Equal(2, rows.Length)
+            Assert.True(rows(0).StartsWith("Tên lớp: GT-LOP1 ") AndAlso rows(0).EndsWith(", 5, 3"), rows(0))
+            Assert.True(rows(1).StartsWith("Tên lớp: GT-LOP2 ") AndAlso rows(1).EndsWith(", 0, 0"), rows(1))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' A digit typed over the selected week cells of a subject places that many periods in each of those weeks, kept on Save.
     <Fact>
     Public Sub KeHoachMonChiTiet_PlacesTypedPeriodsInTheSelectedWeeks_AndSavesThem()

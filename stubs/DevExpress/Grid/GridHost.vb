@@ -706,11 +706,14 @@ Namespace DevExpress.XtraGrid
             If IsDisposed OrElse _view Is Nothing Then Return
             _view.OnRowClick(New RowClickEventArgs(ga, h))
             If _view Is Nothing Then Return
-            _view.OnRowCellClick(New RowCellClickEventArgs(ga, h, gc, _view.GetRowCellValue(h, gc)))
-            If _view Is Nothing OrElse Not plain Then Return
-            If CheckItem(gc) IsNot Nothing Then
+            ' a click on an editable check cell goes into its editor, which toggles it; the view raises no RowCellClick then
+            If plain AndAlso CheckItem(gc) IsNot Nothing AndAlso CanEdit(gc) Then
                 ToggleCheck(h, gc)
-            ElseIf Not _view.OptionsSelection.MultiSelect OrElse (_downHandle = h AndAlso _downColumn Is gc) Then
+                Return
+            End If
+            _view.OnRowCellClick(New RowCellClickEventArgs(ga, h, gc, _view.GetRowCellValue(h, gc)))
+            If _view Is Nothing OrElse Not plain OrElse CheckItem(gc) IsNot Nothing Then Return
+            If Not _view.OptionsSelection.MultiSelect OrElse (_downHandle = h AndAlso _downColumn Is gc) Then
                 If ShowEditorAt(RowOf(h), _cols.IndexOf(gc), Nothing) Then
                     ' a click on an editor button (shown in the cell) presses it at once
                     _editor.PerformLayout()

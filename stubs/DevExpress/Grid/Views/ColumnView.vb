@@ -709,10 +709,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             For h = g.FirstHandle To g.FirstHandle + g.Count - 1
                 vals.Add(If(col IsNot Nothing, GetRowCellValue(h, col), GetRowCellValue(h, s.FieldName)))
             Next
-            Return Summarize(s.SummaryType, vals, s)
+            Return Summarize(s.SummaryType, vals, s, g.FirstHandle)
         End Function
 
-        Friend Function Summarize(kind As DevExpress.Data.SummaryItemType, vals As List(Of Object), item As GridSummaryItem) As Object
+        Friend Function Summarize(kind As DevExpress.Data.SummaryItemType, vals As List(Of Object), item As GridSummaryItem, firstHandle As Integer) As Object
             Dim nums = vals.Where(Function(v) v IsNot Nothing AndAlso Not TypeOf v Is DBNull AndAlso IsNumeric(v)).Select(Function(v) CDec(v)).ToList()
             Select Case kind
                 Case DevExpress.Data.SummaryItemType.Count : Return vals.Count
@@ -724,8 +724,9 @@ Namespace DevExpress.XtraGrid.Views.Base
                     Dim e As New DevExpress.Data.CustomSummaryEventArgs() With {.Item = item, .SummaryProcess = DevExpress.Data.CustomSummaryProcess.Start}
                     RaiseEvent CustomSummaryCalculate(Me, e)
                     e.SummaryProcess = DevExpress.Data.CustomSummaryProcess.Calculate
-                    For Each v In vals
-                        e.FieldValue = v
+                    For i = 0 To vals.Count - 1
+                        e.RowHandle = firstHandle + i
+                        e.FieldValue = vals(i)
                         RaiseEvent CustomSummaryCalculate(Me, e)
                     Next
                     e.SummaryProcess = DevExpress.Data.CustomSummaryProcess.Finalize
@@ -745,7 +746,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 For h = 0 To DataRowCount - 1
                     vals.Add(GetRowCellValue(h, col))
                 Next
-                Dim v = Summarize(s.SummaryType, vals, s)
+                Dim v = Summarize(s.SummaryType, vals, s, 0)
                 s.SummaryValue = v
                 parts.Add(If(String.IsNullOrEmpty(s.DisplayFormat), Convert.ToString(v), String.Format(s.DisplayFormat, v)))
             Next
