@@ -154,7 +154,8 @@ Public Class StaffRoomTests
     End Sub
 
     ' A lecturer's teaching hours of a term: the periods of the credit-class sessions over their weeks, and those times the
-    ' subject's coefficient, printed per department.
+    ' subject's coefficient, printed per department; each class row shows the subject's periods, the periods taught, the
+    ' guidance periods, the coefficient and the converted total under their captions.
     <Fact>
     Public Sub ThongKeGioGiang_PrintsALecturersPeriodsOfTheTerm()
         Const namHoc As String = "2086-2087"
@@ -163,7 +164,7 @@ Public Class StaffRoomTests
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'GG-CB1', N'GG-CB1', N'Giảng viên giờ giảng', " & idBm & ", 1)")
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GG-M1', N'Môn giờ giảng')")
         Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & namHoc & "', 1)")
-        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, He_so) VALUES (" & ky & ", " & idMon & ", 1.5)")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, He_so, Ly_thuyet, Thuc_hanh) VALUES (" & ky & ", " & idMon & ", 1.5, 30, 30)")
         Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'GG-M1-01', 0)")
         Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, ID_cb, So_tiet, Tu_tuan, Den_tuan, Thu) VALUES (" & lopTc & ", N'GG-CB1', 3, 1, 10, 2)")
         Try
@@ -177,9 +178,7 @@ Public Class StaffRoomTests
                 frm.cmdThongKe_GioGiang.PerformClick()
                 Dim texts = PlanTests.PreviewTexts()
                 Assert.Contains("Giảng viên giờ giảng", texts)
-                Assert.Contains("GG-M1-01", texts)
-                Assert.Contains(texts, Function(t) t = "30" OrElse t = "30.00")
-                Assert.Contains(texts, Function(t) t = "45" OrElse t = "45.00")
+                Assert.Equal({"Môn giờ giảng", "GG-M1-01", "0", "60", "30", "0", "1.5", "45"}, texts.Skip(texts.IndexOf("Môn giờ giảng")).Take(8))
             End Using
             Assert.Empty(seen)
         Finally

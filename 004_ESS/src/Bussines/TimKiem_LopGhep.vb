@@ -105,14 +105,15 @@ Namespace ESS.Bussines
                      P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@bm", ID_bm))
         End Function
 
-        ' Per lecturer and class: subject, students, periods, coefficient.
+        ' Per lecturer and class: subject, students, the subject's periods (Tong_tiet), the periods taught, the guidance periods (none recorded: 0),
+        ' the coefficient and the converted total (periods taught x coefficient).
         Public Function ThongKe_TienGiang_Sub(Hoc_ky As Integer, Nam_hoc As String, ID_bm As Integer) As DataTable
-            Return Q("SELECT x.ID_cb AS ID_CB, x.Ten_lop, x.Ten_mon, x.So_sinhvien, SUM(x.So_tiet) AS So_tiet, x.He_so, SUM(x.So_tiet * x.He_so) AS SoTiet_HD_SV FROM (" & TienGiang & ") x " &
-                     "JOIN PLAN_GiaoVien gv ON gv.ID_cb = x.ID_cb WHERE (@bm = 0 OR gv.ID_bm = @bm) GROUP BY x.ID_cb, x.Ten_lop, x.Ten_mon, x.So_sinhvien, x.He_so ORDER BY x.ID_cb, x.Ten_lop",
+            Return Q("SELECT x.ID_cb AS ID_CB, x.Ten_lop, x.Ten_mon, x.So_sinhvien, x.Tong_tiet, SUM(x.So_tiet) AS So_tiet, 0 AS SoTiet_HD_SV, x.He_so, SUM(x.So_tiet * x.He_so) AS TongTiet_Da_QuyDoi FROM (" & TienGiang & ") x " &
+                     "JOIN PLAN_GiaoVien gv ON gv.ID_cb = x.ID_cb WHERE (@bm = 0 OR gv.ID_bm = @bm) GROUP BY x.ID_cb, x.Ten_lop, x.Ten_mon, x.So_sinhvien, x.Tong_tiet, x.He_so ORDER BY x.ID_cb, x.Ten_lop",
                      P("@hk", Hoc_ky), P("@nh", If(Nam_hoc, "")), P("@bm", ID_bm))
         End Function
 
-        Private Const TienGiang As String = "SELECT s.ID_cb, l.Ten_lop_hp AS Ten_lop, dm.Ten_mon, ISNULL(m.He_so, 1) AS He_so, s.So_tiet * (s.Den_tuan - s.Tu_tuan + 1) AS So_tiet, " &
+        Private Const TienGiang As String = "SELECT s.ID_cb, l.Ten_lop_hp AS Ten_lop, dm.Ten_mon, ISNULL(m.He_so, 1) AS He_so, ISNULL(m.Ly_thuyet,0) + ISNULL(m.Thuc_hanh,0) + ISNULL(m.Bai_tap,0) + ISNULL(m.Bai_tap_lon,0) AS Tong_tiet, s.So_tiet * (s.Den_tuan - s.Tu_tuan + 1) AS So_tiet, " &
             "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND ISNULL(d.Huy_dang_ky,0) = 0) AS So_sinhvien FROM PLAN_SukiensTinChi_TC s " &
             "JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = s.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky " &
             "JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND s.ID_cb IS NOT NULL AND s.Thu >= 0"
