@@ -83,6 +83,31 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
+    ' ---- 612 frmLopList: "Cơ sở đào tạo" shows each listed class's campus.
+    <Fact>
+    Public Sub LopList_ShowsEachClassesCampus()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ cơ sở LR')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN cơ sở LR')")
+        Dim cs = {NewId("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'Cơ sở LR Một')"), NewId("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'Cơ sở LR Hai')")}
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, ID_khoa, Ra_truong, So_sv, ID_co_so_dt) VALUES (N'LR-CS1', " & idHe & ", 77, " & idCn & ", 0, 0, 0, " & cs(0) & "), " &
+                        "(N'LR-CS2', " & idHe & ", 77, " & idCn & ", 0, 0, 0, " & cs(1) & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmLopList()
+                frm.Show()
+                Dim tree = frm.TreeViewChuyenNganh.trvLop
+                tree.SelectedNode = SubjectTests.FindNode(tree.Nodes, "LR-CS1").Parent
+                Assert.Equal({"LR-CS1 Cơ sở LR Một", "LR-CS2 Cơ sở LR Hai"},
+                             frm.grdViewLop.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(frm.Ten_lop.Index).FormattedValue & " " & r.Cells(frm.Ten_co_so.Index).FormattedValue))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE Ten_lop IN (N'LR-CS1', N'LR-CS2')")
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so IN (" & cs(0) & ", " & cs(1) & ")")
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
     ' ---- 607 lorlaVia_KiemTraRangBuocMon: a student code that matches no student says so.
     <Fact>
     Public Sub KiemTraRangBuocMon_SaysAnUnknownStudentCodeIsNotFound()

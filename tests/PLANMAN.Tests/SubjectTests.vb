@@ -72,7 +72,7 @@ Public Class SubjectTests
         End Try
     End Sub
 
-    Private Shared Function FindNode(nodes As TreeNodeCollection, text As String) As TreeNode
+    Friend Shared Function FindNode(nodes As TreeNodeCollection, text As String) As TreeNode
         For Each n As TreeNode In nodes
             If n.Text = text Then Return n
             Dim found = FindNode(n.Nodes, text)

@@ -56,12 +56,12 @@ Namespace ESS.Bussines
             Dim ps As New List(Of SqlParameter)(mPs.Select(Function(x) New SqlParameter(x.ParameterName, x.Value)))
             If more IsNot Nothing Then ps.AddRange(more)
             Dim sql As String = "SELECT " & cols & " FROM STU_Lop l LEFT JOIN dmHe h ON h.ID_he = l.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = l.ID_khoa " &
-                "LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = l.ID_chuyen_nganh LEFT JOIN dmNganh ng ON ng.ID_nganh = cn.ID_nganh WHERE " & mWhere & extra
+                "LEFT JOIN dmChuyenNganh cn ON cn.ID_chuyen_nganh = l.ID_chuyen_nganh LEFT JOIN dmNganh ng ON ng.ID_nganh = cn.ID_nganh LEFT JOIN dmCoSoDaoTao cs ON cs.ID_co_so = l.ID_co_so_dt WHERE " & mWhere & extra
             Return Q(sql & If(order = "", "", " ORDER BY " & order), ps.ToArray)
         End Function
 
         Private Const LopCols As String = "l.ID_lop, l.Ten_lop, l.ID_he, h.Ten_he, l.ID_khoa, k.Ten_khoa, l.Khoa_hoc, l.Nien_khoa, l.ID_chuyen_nganh, cn.Chuyen_nganh, cn.ID_nganh, ng.Ten_nganh, " &
-            "l.ID_dt, l.ID_co_so_dt AS ID_co_so, l.So_sv, l.Ra_truong, l.ID_phong, l.Ca_hoc"
+            "l.ID_dt, l.ID_co_so_dt AS ID_co_so, cs.Ten_co_so, l.So_sv, l.Ra_truong, l.ID_phong, l.Ca_hoc"
 
         Public Function Lop1() As DataTable
             Return Sel(LopCols, , "l.Ten_lop")
