@@ -1061,7 +1061,7 @@ CREATE TABLE dbo.[PLAN_GiaoVien] (
     [Ma_cb] NVARCHAR(200),
     [Ngay_sinh] DATETIME,
     [SDT] NVARCHAR(200),
-    [Thinh_giang] BIT DEFAULT 0,
+    [Thinh_giang] INT DEFAULT 0,
     [UserGroup] INT DEFAULT 2,
     [Email] NVARCHAR(200)
 )

@@ -8,6 +8,8 @@ DO $$ BEGIN
 END $$;
 -- SQL Server takes 0/1 for bit everywhere: integer -> boolean becomes an implicit cast.
 UPDATE pg_cast SET castcontext = 'i' WHERE castsource = 'integer'::regtype AND casttarget = 'boolean'::regtype;
+-- and a bit value stored in an int column is 0/1: boolean -> integer becomes an assignment cast.
+UPDATE pg_cast SET castcontext = 'a' WHERE castsource = 'boolean'::regtype AND casttarget = 'integer'::regtype;
 CREATE TABLE IF NOT EXISTS sqlserver_procs (name text PRIMARY KEY, params text, body text);
 CREATE TABLE IF NOT EXISTS sqlserver_names (lname text PRIMARY KEY, name text);
 
@@ -202,4 +204,4 @@ CREATE OR REPLACE VIEW tsql_sys_tables AS
   SELECT coalesce(n.name, c.relname)::text COLLATE ci AS name, c.oid::int AS object_id, 'U'::text AS type
   FROM pg_class c JOIN pg_namespace s ON s.oid = c.relnamespace LEFT JOIN sqlserver_names n ON n.lname = c.relname
   WHERE s.nspname = 'public' AND c.relkind = 'r' AND c.relname NOT LIKE 'sqlserver\_%';
-CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 10 $f$;
+CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 11 $f$;

@@ -13,7 +13,7 @@ Namespace SqlServerStandIn
     ''' <summary>Creates the helper functions once per database and process; keeps the column-name spellings.</summary>
     Public Module PgSetup
         Private ReadOnly _done As New HashSet(Of String)
-        Private Const HelpersVersion = 10
+        Private Const HelpersVersion = 11
         ''' <summary>lower-case name -> spelling of the schema (CREATE TABLE texts).</summary>
         Public ReadOnly Names As New Dictionary(Of String, String)
         ''' <summary>lower-case column name -> its PostgreSQL type, for the names that the schema's tables give one type.</summary>

@@ -47,11 +47,13 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
-    ' ---- 609 frmGiaoVienList: a lecturer's e-mail and "Thỉnh giảng" are stored when added and when edited.
+    ' ---- 609 frmGiaoVienList: a lecturer's e-mail and "Thỉnh giảng" are stored when added and when edited; Sửa opens
+    ' a visiting lecturer with "Thỉnh giảng" ticked.
     <Fact>
     Public Sub GiaoVienList_StoresTheLecturersEmailAndVisitingFlag()
         Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn LR')")
         Dim email = "lr.them@truong.vn", visiting = True
+        Dim opened As New List(Of Boolean)
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New frmGiaoVienList(),
@@ -62,19 +64,22 @@ Public Class LibraryResultTests
                                                                       boxes(0).Text = "LR-CB1"
                                                                       boxes(1).Text = "Giảng viên LR"
                                                                       boxes.First(Function(b) b.Top = lbl.Top - 3).Text = email
-                                                                      d.Controls.OfType(Of CheckBox)().First(Function(c) c.Text = "Thỉnh giảng").Checked = visiting
+                                                                      Dim chk = d.Controls.OfType(Of CheckBox)().First(Function(c) c.Text = "Thỉnh giảng")
+                                                                      opened.Add(chk.Checked)
+                                                                      chk.Checked = visiting
                                                                       CType(d, frmGiaoVien).cmbBoMon.SelectedValue = idBm
                                                                       d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Lưu").PerformClick()
                                                                   End Sub)
                 frm.Show()
                 frm.btnThemGv.PerformClick()
                 Dim stored = Function() Connect.SelectTable("SELECT Email, Thinh_giang FROM PLAN_GiaoVien WHERE Ma_cb = N'LR-CB1'").Rows(0).ItemArray.Select(Function(v) Convert.ToString(v))
-                Assert.Equal({"lr.them@truong.vn", "True"}, stored())
+                Assert.Equal({"lr.them@truong.vn", "1"}, stored())
                 Dim view = frm.grvDanhSachGiaoVien
                 view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ma_cb")) = "LR-CB1")
                 email = "lr.sua@truong.vn" : visiting = False
                 frm.btnSuaGv.PerformClick()
-                Assert.Equal({"lr.sua@truong.vn", "False"}, stored())
+                Assert.Equal({"lr.sua@truong.vn", "0"}, stored())
+                Assert.Equal({False, True}, opened)
             End Using
         Finally
             Connect.Execute("DELETE FROM dmBoMonGiangVien WHERE ID_bm = " & idBm)
