@@ -325,7 +325,7 @@ Public Class frmPhanPhongHocThucHanh
                             PhanPhong_BLL.Update_PhanPhongThucHanh(dt.Rows(i)("ID_kh_mon"), dt.Rows(i)("Top_thu"), dt.Rows(i)("ID_phong"), dt.Rows(i)("ID_phan_bo"), dt.Rows(i)("ID_cb"))
                         End If
                     End If
-                ElseIf dt.Rows(i)("ID_CB") <= 0 Or dt.Rows(i)("ID_phong") <= 0 Then
+                ElseIf dt.Rows(i)("ID_CB").ToString = "" Or dt.Rows(i)("ID_phong") <= 0 Then
                     ' A row without a room loses its saved record, if it has one.
                     If dt.Rows(i)("ID_phan_bo").ToString <> "" Then
                         PhanPhong_BLL.Delete_PhanPhongThucHanh(dt.Rows(i)("ID_phan_bo"))

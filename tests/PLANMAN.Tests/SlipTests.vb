@@ -135,6 +135,46 @@ Public Class SlipTests
         End Try
     End Sub
 
+    ' Menu 210: a practice group with a lecturer whose room is cleared (Delete) and that no room holds after "Phân phòng tự động"
+    ' loses its saved record on Lưu.
+    <Fact>
+    Public Sub PhanPhongHocThucHanh_SavingAGroupWithALecturerLeftWithoutARoom_RemovesItsRecord()
+        Const namHoc As String = "2079-2080"
+        Dim idKh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLoai = Id("INSERT INTO dmLoaiPhong (Ten_loai_phong, Thuc_hanh) VALUES (N'Phòng máy SL', 1)")
+        Dim idPhong = Id("INSERT INTO dmPhongHoc (So_phong, Suc_chua, ID_loai_phong) VALUES (N'SL-TH1', 30, " & idLoai & ")")
+        Dim idLop = Id("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, Ra_truong) VALUES (N'SL-LOP1', 900, 0, 0)")
+        Dim idMon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M1', N'Môn thực hành SL')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'SL-GV1', N'SL-GV1', N'Giảng viên thực hành', 1)")
+        Dim idKhMon = Id("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_hanh, So_top, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 15, 1, N'SL-GV1')")
+        Connect.Execute("INSERT INTO PLAN_PhanPhongThucHanh (ID_kh_mon, Top_thu, ID_phong, ID_cb) VALUES (" & idKhMon & ", 1, " & idPhong & ", N'SL-GV1')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmPhanPhongHocThucHanh()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbCa_hoc.SelectedIndex = 0
+                frm.fgTop.Select(1, 12)
+                GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.fgTop, {New KeyEventArgs(Keys.Delete)})
+                frm.cmdPhanphongTuDong.PerformClick()
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: Đã phân phòng tự động xong", "Thông báo: Đã lưu thành công "}, seen)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon = " & idKhMon)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'SL-GV1'")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmLoaiPhong WHERE ID_loai_phong = " & idLoai)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
     ' Menu 702: the dialog opens on the stored landscape switch, which Duyệt keeps.
     <Fact>
     Public Sub OptionSettingReport_ReopenedShowsAndKeepsLandscape()
