@@ -47,11 +47,13 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
-    ' ---- 609 frmGiaoVienList: a lecturer's e-mail and "Thỉnh giảng" are stored when added and when edited.
+    ' ---- 609 frmGiaoVienList: a lecturer's e-mail and "Thỉnh giảng" are stored when added and when edited; Sửa opens
+    ' a visiting lecturer with "Thỉnh giảng" ticked.
     <Fact>
     Public Sub GiaoVienList_StoresTheLecturersEmailAndVisitingFlag()
         Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn LR')")
         Dim email = "lr.them@truong.vn", visiting = True
+        Dim opened As New List(Of Boolean)
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New frmGiaoVienList(),
@@ -62,24 +64,52 @@ Public Class LibraryResultTests
                                                                       boxes(0).Text = "LR-CB1"
                                                                       boxes(1).Text = "Giảng viên LR"
                                                                       boxes.First(Function(b) b.Top = lbl.Top - 3).Text = email
-                                                                      d.Controls.OfType(Of CheckBox)().First(Function(c) c.Text = "Thỉnh giảng").Checked = visiting
+                                                                      Dim chk = d.Controls.OfType(Of CheckBox)().First(Function(c) c.Text = "Thỉnh giảng")
+                                                                      opened.Add(chk.Checked)
+                                                                      chk.Checked = visiting
                                                                       CType(d, frmGiaoVien).cmbBoMon.SelectedValue = idBm
                                                                       d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Lưu").PerformClick()
                                                                   End Sub)
                 frm.Show()
                 frm.btnThemGv.PerformClick()
                 Dim stored = Function() Connect.SelectTable("SELECT Email, Thinh_giang FROM PLAN_GiaoVien WHERE Ma_cb = N'LR-CB1'").Rows(0).ItemArray.Select(Function(v) Convert.ToString(v))
-                Assert.Equal({"lr.them@truong.vn", "True"}, stored())
+                Assert.Equal({"lr.them@truong.vn", "1"}, stored())
                 Dim view = frm.grvDanhSachGiaoVien
                 view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ma_cb")) = "LR-CB1")
                 email = "lr.sua@truong.vn" : visiting = False
                 frm.btnSuaGv.PerformClick()
-                Assert.Equal({"lr.sua@truong.vn", "False"}, stored())
+                Assert.Equal({"lr.sua@truong.vn", "0"}, stored())
+                Assert.Equal({False, True}, opened)
             End Using
         Finally
             Connect.Execute("DELETE FROM dmBoMonGiangVien WHERE ID_bm = " & idBm)
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE Ma_cb = N'LR-CB1'")
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+        End Try
+    End Sub
+
+    ' ---- 612 frmLopList: "Cơ sở đào tạo" shows each listed class's campus.
+    <Fact>
+    Public Sub LopList_ShowsEachClassesCampus()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ cơ sở LR')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN cơ sở LR')")
+        Dim cs = {NewId("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'Cơ sở LR Một')"), NewId("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'Cơ sở LR Hai')")}
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, ID_khoa, Ra_truong, So_sv, ID_co_so_dt) VALUES (N'LR-CS1', " & idHe & ", 77, " & idCn & ", 0, 0, 0, " & cs(0) & "), " &
+                        "(N'LR-CS2', " & idHe & ", 77, " & idCn & ", 0, 0, 0, " & cs(1) & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmLopList()
+                frm.Show()
+                Dim tree = frm.TreeViewChuyenNganh.trvLop
+                tree.SelectedNode = SubjectTests.FindNode(tree.Nodes, "LR-CS1").Parent
+                Assert.Equal({"LR-CS1 Cơ sở LR Một", "LR-CS2 Cơ sở LR Hai"},
+                             frm.grdViewLop.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(frm.Ten_lop.Index).FormattedValue & " " & r.Cells(frm.Ten_co_so.Index).FormattedValue))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE Ten_lop IN (N'LR-CS1', N'LR-CS2')")
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so IN (" & cs(0) & ", " & cs(1) & ")")
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
 
