@@ -5,7 +5,8 @@ Imports PLANMAN
 ' The reports whose designers take the place, size and text of their controls from their .resx, built with what their
 ' screens hand them: no two shown controls of a band or container lie over each other, none is left without a size or
 ' beyond the page's width, a subreport is as wide as its report's page, and each header, title and fixed label has a
-' text or is bound to data (cells of a detail row may stay blank, as may the cells under a cell that spans rows).
+' text or is bound to data (cells of a row bound to data or a summary may stay blank, as may a header cell under one with
+' text that it continues as one merged cell, by RowSpan or in a table just below).
 <Collection("Program")>
 Public Class ReportLayoutTests
     <Fact>
@@ -34,7 +35,7 @@ Public Class ReportLayoutTests
         Dim rounds = t()
         rounds.Columns.Add("Hoc_ky", GetType(Integer))
         Dim reports As XtraReport() = {
-            New rptBELTAREX_LichThiTheoLopTinChi(t(), "", ""), bienBan, New rptBienBanXacNhanCanBoCoiThi_MainReport(t(), d()),
+            New rptBELTAREX_LichThiTheoLopTinChi(t(), "KẾT THÚC HỌC PHẦN HỌC KỲ 1 NĂM HỌC 2024-2025 (KHÓA TS NĂM 2024)", "TỪ NGÀY 02/06/2025 ĐẾN NGÀY 13/06/2025"), bienBan, New rptBienBanXacNhanCanBoCoiThi_MainReport(t(), d()),
             duThi, New rptDanhSachDuThiKetThucHocPhan_MainReport(t(), d()), New rptDanhSachPhongThiKemDiemThanhPhan_MainReport(t(), d(), d()),
             New rptKetQuaThiLai_MainReport(t(), d()), New rptKetQuaThiLan1(t()), New rptKetQuaThiLan2_MainReport(t(), d()),
             New rptPriteLixLichThiKetThucHocPhan(t()), New rptVELVORIA_BangTongHopGioThi(t(), rounds),
@@ -57,6 +58,17 @@ Public Class ReportLayoutTests
     ''' <summary>Adds the faults of the shown controls of a band or container (and of the cells of its tables) to the list.</summary>
     Private Shared Sub Check(where As String, container As XRControl, width As Single, faults As List(Of String))
         Dim shown = container.Controls.Cast(Of XRControl)().Where(Function(c) c.Visible AndAlso Not TypeOf c Is XRPageBreak).ToList()
+        ' The shown cells of its tables in the container's place; a cell that spans rows reaches down over them.
+        Dim boxes As New Dictionary(Of XRTableCell, RectangleF)
+        For Each table In shown.OfType(Of XRTable)()
+            Dim rows = table.Rows.Where(Function(r) r.Visible).ToList()
+            For i = 0 To rows.Count - 1
+                For Each cell In rows(i).Cells.Where(Function(x) x.Visible)
+                    boxes(cell) = New RectangleF(table.LeftF + cell.LocationF.X, table.TopF + rows.Take(i).Sum(Function(r) r.HeightF),
+                                                 cell.WidthF, rows.Skip(i).Take(Math.Max(1, cell.RowSpan)).Sum(Function(r) r.HeightF))
+                Next
+            Next
+        Next
         For i = 0 To shown.Count - 1
             Dim c = shown(i)
             If c.WidthF <= 0 OrElse c.HeightF <= 0 Then faults.Add(where & ": " & c.Name & " has no size")
@@ -68,15 +80,13 @@ Public Class ReportLayoutTests
                 If o.Width > 1 AndAlso o.Height > 1 Then faults.Add(where & ": " & c.Name & " lies over " & shown(j).Name)
             Next
             If TypeOf c Is XRTable Then
-                Dim rows = CType(c, XRTable).Rows.Where(Function(r) r.Visible).ToList()
-                For Each row In rows
-                    For Each cell In row.Cells.Where(Function(x) x.Visible)
-                        If cell.WidthF <= 0 OrElse cell.HeightF <= 0 Then faults.Add(where & ": cell " & cell.Name & " has no size")
-                        Dim spanned = rows.Take(rows.IndexOf(row)).Any(Function(above) above.Cells.Any(Function(a) a.RowSpan > rows.IndexOf(row) - rows.IndexOf(above) AndAlso
-                                          a.LocationF.X <= cell.LocationF.X + 0.5 AndAlso a.LocationF.X + a.WidthF >= cell.LocationF.X + cell.WidthF - 0.5))
-                        If Not spanned AndAlso Not TypeOf container Is DetailBand AndAlso Not HasText(cell) Then faults.Add(where & ": header cell " & cell.Name & " has no text")
-                        Check(where, cell, width, faults)
-                    Next
+                For Each cell In boxes.Keys.Where(Function(x) x.Row.Table Is c)
+                    If cell.WidthF <= 0 OrElse cell.HeightF <= 0 Then faults.Add(where & ": cell " & cell.Name & " has no size")
+                    Dim b = boxes(cell)
+                    Dim continued = boxes.Any(Function(a) HasText(a.Key) AndAlso a.Value.Top < b.Top AndAlso a.Value.Bottom >= b.Top - 0.5 AndAlso
+                                                  a.Value.Left <= b.Left + 0.5 AndAlso a.Value.Right >= b.Right - 0.5)
+                    If Not continued AndAlso Not cell.Row.Cells.Any(AddressOf Bound) AndAlso Not HasText(cell) Then faults.Add(where & ": header cell " & cell.Name & " has no text")
+                    Check(where, cell, width, faults)
                 Next
             ElseIf TypeOf c Is XRLabel AndAlso Not TypeOf c Is XRPageInfo AndAlso Not HasText(c) Then
                 faults.Add(where & ": label " & c.Name & " has no text")
@@ -85,9 +95,14 @@ Public Class ReportLayoutTests
         Next
     End Sub
 
-    ''' <summary>A text of its own, a binding of its text to data, or a running summary that numbers the rows.</summary>
+    ''' <summary>A text of its own or a bound one.</summary>
     Private Shared Function HasText(c As XRControl) As Boolean
-        Return Trim(c.Text) <> "" OrElse c.DataBindings.Count > 0 OrElse c.ExpressionBindings.Any(Function(e) e.PropertyName = "Text") OrElse
+        Return Trim(c.Text) <> "" OrElse Bound(c)
+    End Function
+
+    ''' <summary>A binding of its text to data, or a running summary (a row number, a total).</summary>
+    Private Shared Function Bound(c As XRControl) As Boolean
+        Return c.DataBindings.Count > 0 OrElse c.ExpressionBindings.Any(Function(e) e.PropertyName = "Text") OrElse
             (c.Summary IsNot Nothing AndAlso c.Summary.Running <> SummaryRunning.None)
     End Function
 End Class
