@@ -8,7 +8,8 @@ runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tool
 out=$(mktemp)
 set +e
 # Each run starts on a freshly loaded database (a killed run leaves its rows behind). Mono's libgdiplus now and then
-# aborts in native code (a runtime fault, not a test's): such a run is made again. Mono's crash report can hang on the broken
+# aborts in native code, and its file dialog's folder worker (MWFVFS) may end the process when a dialog closes before the
+# worker's BeginInvoke (runtime faults, not a test's): such a run is made again. Mono's crash report can hang on the broken
 # heap, so a run that has reported a crash is ended after 20 seconds.
 export MONO_DEBUG=no-gdb-backtrace
 kill_tree() { local c; for c in $(pgrep -P "$1"); do kill_tree "$c"; done; kill -9 "$1" 2>/dev/null; }
@@ -25,7 +26,7 @@ for attempt in 1 2 3; do
   wait $pid
   rc=$?
   sleep 1
-  grep -q "Native Crash Reporting" "$out" || break
+  grep -q "Native Crash Reporting\|MWFVFS+WorkerThread" "$out" || break
 done
 set -e
 awk '/Total: [0-9]+/ { gsub(",", ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t = $(i+1); if ($i == "Failed:") f = $(i+1); if ($i == "Errors:") e = $(i+1) } }
