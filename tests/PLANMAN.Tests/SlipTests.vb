@@ -135,8 +135,8 @@ Public Class SlipTests
         End Try
     End Sub
 
-    ' Menu 210: a practice group with a lecturer whose room is cleared (Delete) and that no room holds after "Phân phòng tự động"
-    ' loses its saved record on Lưu.
+    ' Menu 210: a practice group with a lecturer whose room is cleared (Delete on its "Tên phòng" cell) and that no room holds
+    ' after "Phân phòng tự động" loses its saved record on Lưu.
     <Fact>
     Public Sub PhanPhongHocThucHanh_SavingAGroupWithALecturerLeftWithoutARoom_RemovesItsRecord()
         Const namHoc As String = "2079-2080"
@@ -156,7 +156,7 @@ Public Class SlipTests
                 frm.cmbNam_hoc.SelectedValue = idKh
                 frm.cmbHoc_ky.SelectedIndex = 0
                 frm.cmbCa_hoc.SelectedIndex = 0
-                frm.fgTop.Select(1, 12)
+                frm.fgTop.Select(1, frm.fgTop.Cols("Ten_phong").Index)
                 GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.fgTop, {New KeyEventArgs(Keys.Delete)})
                 frm.cmdPhanphongTuDong.PerformClick()
                 frm.cmdSave.PerformClick()

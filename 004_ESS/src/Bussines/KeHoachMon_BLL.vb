@@ -126,7 +126,8 @@ Namespace ESS.Bussines
               P("@p", If(ID_phong_hoc > 0, CType(ID_phong_hoc, Object), DBNull.Value)), P("@id", ID_kh_mon))
         End Sub
 
-        ' One row per practice group (Top_thu 1 .. So_top) of the term's plans with practice, with its room (PLAN_PhanPhongThucHanh).
+        ' One row per practice group (Top_thu 1 .. So_top) of the term's plans with practice, with its room (PLAN_PhanPhongThucHanh);
+        ' only the columns the practice-room screen names, in its order: its grid's Delete clears rooms at column 12, Ten_phong.
         Public Function PhanBoPhongThucHanh() As DataTable
             Dim plans As DataTable = Q(ShiftCode(PlanRows) & "AND ISNULL(km.Thuc_hanh,0) > 0 ORDER BY l.Ten_lop, m.Ten_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
             Dim dt As DataTable = plans.Clone
@@ -142,7 +143,7 @@ Namespace ESS.Bussines
                     If hit.Length > 0 Then nr("ID_phong") = N(hit(0)("ID_phong")) : nr("Ten_phong") = Str(hit(0)("So_phong")) : nr("ID_phan_bo") = N(hit(0)("ID_phan_bo"))
                 Next
             Next
-            Return dt
+            Return dt.DefaultView.ToTable(False, "ID_phan_bo", "ID_kh_mon", "Khoa_hoc", "ID_he", "ID_khoa", "ID_phong", "Ten_mon", "Ten_lop", "So_sv", "Ca_hoc", "Top_thu", "Ten_phong", "ID_cb", "Ho_ten")
         End Function
 
         ' Teaching notices by department: each lecturer's plans of the term with their periods.
