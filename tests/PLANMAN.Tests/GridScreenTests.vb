@@ -55,6 +55,34 @@ Public Class GridScreenTests
         End Try
     End Sub
 
+    ' (Menu 615) The Thêm button of the auto filter row (the one row of an empty list) adds a campus; the new row's Sửa edits it.
+    <Fact>
+    Public Sub DanhMucCoSo_AddsACampusByTheFilterRowsButton_AndEditsItByMouse()
+        Dim saved = Function() Connect.ExecuteScalar("SELECT Ten_co_so FROM dmCoSoDaoTao WHERE Ma_co_so = N'GS-CS1'")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucCoSo()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                DirectoryScreenTests.Steps(Sub() ClickCell(view, DevExpress.XtraGrid.GridControl.AutoFilterRowHandle, frm.GridColumn6), "",
+                    Sub(d As lorlaVia_DanhMucCoSo_Item)
+                        d.txtMa_co_so.Text = "GS-CS1"
+                        d.txtTen_co_so.Text = "Cơ sở chuột"
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Equal("Cơ sở chuột", saved())
+                DirectoryScreenTests.Steps(Sub() ClickCell(view, RowOf(view, "Ma_co_so", "GS-CS1"), frm.GridColumn7), "",
+                    Sub(d As lorlaVia_DanhMucCoSo_Item)
+                        d.txtTen_co_so.Text = "Cơ sở chuột đổi tên"
+                        d.btnLuu.PerformClick()
+                    End Sub)
+                Assert.Equal("Cơ sở chuột đổi tên", saved())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE Ma_co_so = N'GS-CS1'")
+        End Try
+    End Sub
+
     ' (Menu 605) Subjects picked with the mouse in the look-ups' drop-downs are saved as the equivalence.
     <Fact>
     Public Sub MonTuongDuong_SubjectsPickedByMouseInTheDropDown_AreSaved()

@@ -683,7 +683,7 @@ Namespace DevExpress.XtraGrid
             MyBase.OnCellMouseClick(e)
             If _view Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             If e.RowIndex < _offset Then
-                If e.Button = MouseButtons.Left Then ShowEditorAt(e.RowIndex, e.ColumnIndex, Nothing)
+                If e.Button = MouseButtons.Left Then BeginInvoke(New MethodInvoker(Sub() If ShowEditorAt(e.RowIndex, e.ColumnIndex, Nothing) Then PressButtonAt(New Point(e.X, e.Y))))
                 Return
             End If
             Dim h = HandleAt(e.RowIndex)
@@ -714,13 +714,15 @@ Namespace DevExpress.XtraGrid
             _view.OnRowCellClick(New RowCellClickEventArgs(ga, h, gc, _view.GetRowCellValue(h, gc)))
             If _view Is Nothing OrElse Not plain OrElse CheckItem(gc) IsNot Nothing Then Return
             If Not _view.OptionsSelection.MultiSelect OrElse (_downHandle = h AndAlso _downColumn Is gc) Then
-                If ShowEditorAt(RowOf(h), _cols.IndexOf(gc), Nothing) Then
-                    ' a click on an editor button (shown in the cell) presses it at once
-                    _editor.PerformLayout()
-                    Dim btn = TryCast(_editor.GetChildAtPoint(p), Button)
-                    If btn IsNot Nothing Then btn.PerformClick()
-                End If
+                If ShowEditorAt(RowOf(h), _cols.IndexOf(gc), Nothing) Then PressButtonAt(p)
             End If
+        End Sub
+
+        ' a click on an editor button (shown in the cell) presses it at once
+        Private Sub PressButtonAt(p As Point)
+            _editor.PerformLayout()
+            Dim btn = TryCast(_editor.GetChildAtPoint(p, GetChildAtPointSkip.Invisible), Button)
+            If btn IsNot Nothing Then btn.PerformClick()
         End Sub
 
         Protected Overrides Sub OnCellMouseDoubleClick(e As DataGridViewCellMouseEventArgs)
@@ -852,7 +854,7 @@ Namespace DevExpress.XtraGrid
             Dim item As RepositoryItem
             If filter Then
                 If CheckItem(gc) IsNot Nothing OrElse Not gc.OptionsFilter.AllowAutoFilter Then Return False
-                item = New RepositoryItemTextEdit()
+                item = If(ButtonCell(gc), New RepositoryItemTextEdit())
             Else
                 If Not _view.IsDataRow(h) OrElse CheckItem(gc) IsNot Nothing OrElse Not (CanEdit(gc) OrElse ButtonsOnly(gc)) Then Return False
                 If Not _view.OnShowingEditor() Then Return False
@@ -983,6 +985,7 @@ Namespace DevExpress.XtraGrid
                     Return
                 End If
                 If e.RowIndex < _offset Then
+                    If ButtonCell(_cols(e.ColumnIndex)) IsNot Nothing Then PaintButtons(e, ButtonCell(_cols(e.ColumnIndex)), True)
                     If CheckItem(_cols(e.ColumnIndex)) IsNot Nothing Then
                         e.Paint(e.ClipBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border)
                         e.Handled = True
@@ -1017,20 +1020,39 @@ Namespace DevExpress.XtraGrid
                 If merge <> 0 Then PaintCell(e, text, Nothing, merge)
                 Dim be = TryCast(gc.ColumnEdit, RepositoryItemButtonEdit)
                 If be IsNot Nothing AndAlso gc.ShowButtonMode = ShowButtonModeEnum.ShowAlways AndAlso be.Buttons.Count > 0 AndAlso Not TypeOf be Is RepositoryItemPopupBase Then
-                    If Not e.Handled Then e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
-                    Dim x = e.CellBounds.Right - 1
-                    For Each b In be.Buttons.Reverse()
-                        If Not b.Visible Then Continue For
-                        Dim cap = b.GetDisplayCaption()
-                        Dim w = If(b.Width > 0, b.Width, Math.Max(20, TextRenderer.MeasureText(cap, e.CellStyle.Font).Width + 8))
-                        x -= w
-                        ButtonRenderer.DrawButton(e.Graphics, New Rectangle(x, e.CellBounds.Y + 1, w, e.CellBounds.Height - 3), cap, e.CellStyle.Font, False, VisualStyles.PushButtonState.Normal)
-                    Next
-                    e.Handled = True
+                    PaintButtons(e, be, False)
+                ElseIf ButtonCell(gc) IsNot Nothing Then
+                    PaintButtons(e, ButtonCell(gc), True)
                 End If
             Catch ex As Exception
                 ' a handler's error while painting must not break the grid's painting
             End Try
+        End Sub
+
+        ''' The column's button editor when its text box is hidden: its buttons fill every cell, the auto filter row's too.
+        Private Shared Function ButtonCell(gc As GridColumn) As RepositoryItemButtonEdit
+            Dim be = TryCast(gc.ColumnEdit, RepositoryItemButtonEdit)
+            If be Is Nothing OrElse be.TextEditStyle <> DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor OrElse be.Buttons.Count = 0 OrElse TypeOf be Is RepositoryItemPopupBase Then Return Nothing
+            Return be
+        End Function
+
+        Private Sub PaintButtons(e As DataGridViewCellPaintingEventArgs, be As RepositoryItemButtonEdit, fill As Boolean)
+            If Not e.Handled Then e.Paint(e.ClipBounds, DataGridViewPaintParts.All)
+            Dim shown = be.Buttons.Where(Function(b) b.Visible).Reverse().ToList()
+            Dim x = e.CellBounds.Right - 1
+            For Each b In shown
+                Dim cap = b.GetDisplayCaption()
+                Dim w = If(fill, (x - e.CellBounds.X) \ (shown.Count - shown.IndexOf(b)), If(b.Width > 0, b.Width, Math.Max(20, TextRenderer.MeasureText(cap, e.CellStyle.Font).Width + 8)))
+                x -= w
+                Dim r As New Rectangle(x, e.CellBounds.Y + 1, w, e.CellBounds.Height - 3)
+                Dim img = b.ImageOptions.Image
+                If img Is Nothing Then
+                    ButtonRenderer.DrawButton(e.Graphics, r, cap, e.CellStyle.Font, False, VisualStyles.PushButtonState.Normal)
+                Else
+                    ButtonRenderer.DrawButton(e.Graphics, r, cap, e.CellStyle.Font, img, New Rectangle(r.X + (r.Width - img.Width) \ 2, r.Y + (r.Height - img.Height) \ 2, img.Width, img.Height), False, VisualStyles.PushButtonState.Normal)
+                End If
+            Next
+            e.Handled = True
         End Sub
 
         ''' 0: not merged; bit 1: merged with the row above; bit 2: merged with the row below.

@@ -612,6 +612,15 @@ Namespace DevExpress.XtraEditors
             If mButtonControls Is Nothing Then Return
             Dim h = ClientSize.Height
             Dim x = 0
+            ' with the text box hidden, the buttons share the editor's whole width
+            Dim p = TryCast(MyBase.Properties, RepositoryItemButtonEdit)
+            If p IsNot Nothing AndAlso p.TextEditStyle = TextEditStyles.HideTextEditor AndAlso mButtonControls.Count > 0 Then
+                For Each btn In mButtonControls
+                    Dim w = (ClientSize.Width - x) \ (mButtonControls.Count - mButtonControls.IndexOf(btn))
+                    btn.SetBounds(x, 0, w, h) : x += w
+                Next
+                Return
+            End If
             For Each btn In mButtonControls.Where(Function(b) DirectCast(b.Tag, EditorButton).IsLeft)
                 btn.SetBounds(x, 0, ButtonWidth(btn), h) : x += btn.Width
             Next
