@@ -48,7 +48,7 @@ Module Program
     End Sub
 
     ''' <summary>
-    ''' Loads the user and the user's rights in this subsystem from the database into gobjUser.
+    ''' Loads the user and the user's rights in this subsystem from the database into gobjUser, and the user's report titles.
     ''' </summary>
     Public Function SignIn(ByVal userName As String) As Boolean
         Dim users As New Users_Bussines(gID_ph, userName)
@@ -57,6 +57,7 @@ Module Program
             Return False
         End If
         gobjUser = users.Users(0)
+        GetReportHeader()
         Return True
     End Function
 End Module

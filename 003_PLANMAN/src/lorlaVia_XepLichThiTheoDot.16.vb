@@ -176,13 +176,13 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                                     dr("Tong") = CDbl("1")
                                 Case Is <= 90
                                     dr("He_so1_5") = "x"
-                                    dr("Tong") = CDbl("1,5")
+                                    dr("Tong") = CDbl(1.5)
                                 Case Is <= 120
                                     dr("He_so2") = "x"
                                     dr("Tong") = CDbl("2")
                                 Case Is <= 150
                                     dr("He_so2_5") = "x"
-                                    dr("Tong") = CDbl("2,5")
+                                    dr("Tong") = CDbl(2.5)
                                 Case Else
                                     dr("He_so3") = "x"
                                     dr("Tong") = CDbl("3")

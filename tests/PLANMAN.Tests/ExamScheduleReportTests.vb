@@ -129,12 +129,21 @@ Public Class ExamScheduleReportTests
     End Sub
 
     <Fact>
-    Public Sub InLichThiTheoLopTinChi_ListsTheRoomsCreditClass()
-        WithSchedule("BELTAREX", Sub(frm, d)
-                         Dim t = Press(frm.btnInLichThiTheoLopTinChi)
-                         Assert.Contains("KẾT THÚC HỌC PHẦN HỌC KỲ 1 NĂM HỌC " & NamHoc & " (KHÓA TS NĂM 47)", t)
-                         Assert.Contains("XLT-LHP", t)
-                     End Sub)
+    Public Sub InLichThiTheoLopTinChi_ListsTheRoomsCreditClass_UnderTheUnitsSchoolAtTheFirstPrint()
+        Dim tieuDe = NewId("INSERT INTO SYS_BaoCaoTieuDe (ID_dv, Tieu_de_Ten_truong) SELECT ID_dv, N'TRƯỜNG XLT' FROM SYS_NguoiDung WHERE UserName = N'admin'")
+        Dim keep = mdlCommon.gTieu_de_ten_truong
+        mdlCommon.gTieu_de_ten_truong = ""
+        Try
+            WithSchedule("BELTAREX", Sub(frm, d)
+                             Dim t = Press(frm.btnInLichThiTheoLopTinChi)
+                             Assert.Contains("TRƯỜNG XLT", t)
+                             Assert.Contains("KẾT THÚC HỌC PHẦN HỌC KỲ 1 NĂM HỌC " & NamHoc & " (KHÓA TS NĂM 47)", t)
+                             Assert.Contains("XLT-LHP", t)
+                         End Sub)
+        Finally
+            mdlCommon.gTieu_de_ten_truong = keep
+            Connect.Execute("DELETE FROM SYS_BaoCaoTieuDe WHERE ID = " & tieuDe)
+        End Try
     End Sub
 
     <Fact>
@@ -144,6 +153,8 @@ Public Class ExamScheduleReportTests
                          Assert.Contains("Giám Thị Một", t)
                          Assert.Contains("Giám Thị Hai", t)
                          Assert.DoesNotContain("12-18-" & Year, t)
+                         Assert.Equal(2, t.Where(Function(x) x = "1.5").Count())
+                         Assert.Equal("3", t.SkipWhile(Function(x) x <> "Tổng cộng").ElementAt(2))
                      End Sub)
     End Sub
 
