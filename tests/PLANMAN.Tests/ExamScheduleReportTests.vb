@@ -238,6 +238,30 @@ Public Class ExamScheduleReportTests
     End Sub
 
     <Fact>
+    Public Sub VELVORIA_DanhSachCanBoCoiThiDuKien_PrintsOnlyTheDateTickedInTheListThatAClickElsewhereCloses()
+        WithSchedule("VELVORIA", Sub(frm, d)
+                         Dim phong = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, ID_phong, ID_co_so, Ngay_thi, Tu_tiet, So_tiet, Si_so, ID_cb_coi_thi1) VALUES (" &
+                                           d("TCT_DotThi") & ", N'" & d("dmMonHoc") & "', 1, 0, N'P 2', " & d("dmPhongHoc") & ", " & d("dmCoSoDaoTao") & ", '" & Year & "-12-19', 1, 2, 1, N'XLTGV1')")
+                         Try
+                             Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv, SBD) VALUES (" & phong & ", N'XLT1', N'002')")
+                             Dim t = Press(frm.btnVELVORIA_DanhSachCanBoCoiThiDuKien, "In", Sub(f)
+                                                                                              Dim ngay = CType(f, frmTuyChonInTCT).luNgayThi
+                                                                                              ngay.ShowPopup()
+                                                                                              Dim list = Application.OpenForms.Cast(Of Form)().Where(Function(w) w.Owner Is f).SelectMany(Function(w) w.Controls.OfType(Of CheckedListBox)()).Single()
+                                                                                              Dim r = list.GetItemRectangle(Enumerable.Range(0, list.Items.Count).Single(Function(i) Equals(TryCast(list.Items(i), DevExpress.XtraEditors.Controls.CheckedListBoxItem)?.Value, New Date(Year, 12, 18))))
+                                                                                              GridScreenTests.Click(list, New Point(r.X + 6, r.Y + r.Height \ 2))
+                                                                                              GridScreenTests.Click(f, New Point(f.ClientSize.Width - 3, f.ClientSize.Height - 3))
+                                                                                              Assert.False(ngay.IsPopupOpen)
+                                                                                          End Sub)
+                             Assert.Contains("18/12/" & Year, t)
+                             Assert.DoesNotContain("19/12/" & Year, t)
+                         Finally
+                             Connect.Execute("DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & phong)
+                         End Try
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub VELVORIA_InDanhSachThiLai_ListsTheRoomsCandidates_NotTheRoomKey()
         WithSchedule("VELVORIA", Sub(frm, d)
                          Dim t = Press(frm.btnVELVORIA_InDanhSachThiLai)

@@ -6,12 +6,13 @@ Imports PLANMAN
 ' Grids used with the mouse as a user does: the clicks reach the grid's window as the window system delivers them.
 <Collection("Program")>
 Public Class GridScreenTests
-    ''' <summary>A left click at a point of a control: the button-down and button-up messages through its window procedure.</summary>
-    Private Shared Sub Click(c As Control, p As Point)
+    ''' <summary>A left click at a point of a control: the button-down and button-up messages through the message loop's filters and its window procedure.</summary>
+    Friend Shared Sub Click(c As Control, p As Point)
         Dim wndProc = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim at = New IntPtr((p.Y << 16) Or (p.X And &HFFFF))
-        wndProc.Invoke(c, {Message.Create(c.Handle, &H201, New IntPtr(1), at)})
-        wndProc.Invoke(c, {Message.Create(c.Handle, &H202, IntPtr.Zero, at)})
+        For Each m In {Message.Create(c.Handle, &H201, New IntPtr(1), at), Message.Create(c.Handle, &H202, IntPtr.Zero, at)}
+            If Not Application.FilterMessage(m) Then wndProc.Invoke(c, {m})
+        Next
         ' what the click started runs from the message queue
         For i As Integer = 1 To 5
             Application.DoEvents()

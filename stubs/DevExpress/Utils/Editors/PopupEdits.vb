@@ -27,6 +27,7 @@ Namespace DevExpress.XtraEditors
 
     Public Class PopupBaseEdit
         Inherits ButtonEdit
+        Implements IMessageFilter
         Private mPopup As PopupWindow
         Public Event Popup As EventHandler
         Public Event QueryPopUp As CancelEventHandler
@@ -84,6 +85,7 @@ Namespace DevExpress.XtraEditors
             AddHandler mPopup.Deactivate, Sub() ClosePopupLater()
             AddHandler mPopup.KeyDown, AddressOf PopupKeys
             mPopup.Show(TryCast(TopLevelControl, Form))
+            Application.AddMessageFilter(Me)
             RaiseEvent Popup(Me, EventArgs.Empty)
             p.RaisePopup(Me)
         End Sub
@@ -99,6 +101,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub ClosePopup()
             If mPopup Is Nothing Then Return
+            Application.RemoveMessageFilter(Me)
             Dim w = mPopup
             mPopup = Nothing
             OnPopupClosing(w.Controls(0))
@@ -107,6 +110,13 @@ Namespace DevExpress.XtraEditors
             DirectCast(MyBase.Properties, RepositoryItemPopupBase).RaiseCloseUp(Me)
             RaiseEvent Closed(Me, EventArgs.Empty)
         End Sub
+
+        ''' <summary>A mouse button pressed outside the open drop-down and the editor closes the drop-down, keeping its choice.</summary>
+        Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Dim c = Control.FromChildHandle(m.HWnd)
+            If {&H201, &H204, &HA1, &HA4}.Contains(m.Msg) AndAlso Not (c Is Me OrElse Contains(c) OrElse c Is mPopup OrElse mPopup.Contains(c)) Then ClosePopup()
+            Return False
+        End Function
 
         ''' <summary>Called with the drop-down content before the drop-down closes (editors commit their choice here).</summary>
         Protected Overridable Sub OnPopupClosing(content As Control)
@@ -146,7 +156,7 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
-            If disposing AndAlso mPopup IsNot Nothing Then mPopup.Dispose() : mPopup = Nothing
+            If disposing AndAlso mPopup IsNot Nothing Then Application.RemoveMessageFilter(Me) : mPopup.Dispose() : mPopup = Nothing
             MyBase.Dispose(disposing)
         End Sub
     End Class
