@@ -251,32 +251,13 @@ Public Class CultureAndSummaryTests
     ' 101 "In kế hoạch theo lớp" (rptKeHoachNam): the TT column numbers the printed classes.
     <Fact>
     Public Sub LapKeHoachNam_InKeHoachTheoLop_NumbersTheClasses()
-        Const namHoc As String = "2084-2085"
-        Dim plan = PlanTests.NewTermPlan(namHoc)
         Dim names = {"TT-LOP1", "TT-LOP2"}
-        Dim lops = names.Select(Function(l) NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'" & l & "', 84, 0)")).ToArray()
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Dim seen As New List(Of String), texts As List(Of String)
-            Using frm As New frmLapKeHoachNamList_New(),
-                  answer = PlanTests.OnModal(seen, Sub(d)
-                                                       CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
-                                                       CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
-                                                   End Sub)
-                frm.Show()
-                frm.btnMoKeHoach.PerformClick()
-                Dim view = frm.grvDanhSach
-                For Each l In names
-                    view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = l), "Chon", True)
-                Next
-                frm.btnInKeHoachTheoLop.PerformClick()
-                texts = PlanTests.PreviewTexts()
-            End Using
-            Assert.Equal({"1", "2"}, names.Select(Function(l) texts(texts.IndexOf(l) - 1)))
-        Finally
-            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
-            PlanTests.DeleteTermPlan(namHoc)
-        End Try
+        Dim texts = PlanTests.PrintYearPlanByClass("2084-2085", names, Sub(view)
+                                                                           For Each l In names
+                                                                               view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = l), "Chon", True)
+                                                                           Next
+                                                                       End Sub)
+        Assert.Equal({"1", "2"}, names.Select(Function(l) texts(texts.IndexOf(l) - 1)))
     End Sub
 
     ' 203 "In toàn trường" and "In theo khoa" (rptThoiKhoaBieuKT): the TT column numbers the class's two sessions, whose

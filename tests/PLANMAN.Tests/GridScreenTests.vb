@@ -199,33 +199,14 @@ Public Class GridScreenTests
     ' prints the ticked class only.
     <Fact>
     Public Sub LapKeHoachNam_AClickTicksAClass_ASecondUnticksIt_AndThePrintByClassHoldsTheTickedOnly()
-        Const namHoc As String = "2012-2013"
-        Dim plan = PlanTests.NewTermPlan(namHoc)
         Dim names = {"GS-CHON1", "GS-CHON2"}
-        Dim lops = names.Select(Function(l) CInt(Connect.ExecuteScalar("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'" & l & "', 12, 0) SELECT @@IDENTITY"))).ToArray()
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Dim seen As New List(Of String), texts As List(Of String)
-            Using frm As New frmLapKeHoachNamList_New(),
-                  answer = PlanTests.OnModal(seen, Sub(d)
-                                                       CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
-                                                       CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
-                                                   End Sub)
-                frm.Show()
-                frm.btnMoKeHoach.PerformClick()
-                Dim view = frm.grvDanhSach
-                For Each l In {names(0), names(1), names(1)}
-                    ClickCell(view, RowOf(view, "Ten_lop", l), view.Columns("Chon"))
-                Next
-                Assert.Equal({True, False}, names.Select(Function(l) True.Equals(view.GetRowCellValue(RowOf(view, "Ten_lop", l), "Chon"))))
-                frm.btnInKeHoachTheoLop.PerformClick()
-                texts = PlanTests.PreviewTexts()
-            End Using
-            Assert.Contains(names(0), texts)
-            Assert.DoesNotContain(names(1), texts)
-        Finally
-            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
-            PlanTests.DeleteTermPlan(namHoc)
-        End Try
+        Dim texts = PlanTests.PrintYearPlanByClass("2012-2013", names, Sub(view)
+                                                                           For Each l In {names(0), names(1), names(1)}
+                                                                               ClickCell(view, RowOf(view, "Ten_lop", l), view.Columns("Chon"))
+                                                                           Next
+                                                                           Assert.Equal({True, False}, names.Select(Function(l) True.Equals(view.GetRowCellValue(RowOf(view, "Ten_lop", l), "Chon"))))
+                                                                       End Sub)
+        Assert.Contains(names(0), texts)
+        Assert.DoesNotContain(names(1), texts)
     End Sub
 End Class

@@ -68,6 +68,32 @@ Public Class PlanTests
         Return frm
     End Function
 
+    ' (Menu 101) A term plan of namHoc and a class of each name (of the intake of namHoc's first year), the year-plan screen
+    ' opened on the plan through its Open dialog: act on its class list, then "In kế hoạch theo lớp"; returns the preview's
+    ' texts. The plan and the classes are deleted after.
+    Friend Shared Function PrintYearPlanByClass(namHoc As String, names As String(), act As Action(Of DevExpress.XtraGrid.Views.Grid.GridView)) As List(Of String)
+        Dim plan = NewTermPlan(namHoc)
+        Dim lops = names.Select(Function(l) NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'" & l & "', " & namHoc.Substring(2, 2) & ", 0)")).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmLapKeHoachNamList_New(),
+                  answer = OnModal(seen, Sub(d)
+                                             CType(d, frmKeHoachNamOpen_New).luNamHoc.EditValue = plan(0)
+                                             CType(d, frmKeHoachNamOpen_New).cmdOpen.PerformClick()
+                                         End Sub)
+                frm.Show()
+                frm.btnMoKeHoach.PerformClick()
+                act(frm.grvDanhSach)
+                frm.btnInKeHoachTheoLop.PerformClick()
+                Return PreviewTexts()
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            DeleteTermPlan(namHoc)
+        End Try
+    End Function
+
     <Fact>
     Public Sub KeHoachMonChiTiet_OpensATermPlan_ListingItsSubjectsAndWeeks_AndSavesAnEditedPeriodCount()
         Const namHoc As String = "2090-2091"
