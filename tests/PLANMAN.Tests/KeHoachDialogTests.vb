@@ -112,7 +112,7 @@ Public Class KeHoachDialogTests
     End Sub
 
     ' Placing periods by hand on the subject-plan screen (102): the periods a week edited in the dialog are totalled under
-    ' its grid, and the week cells take theory plus practice.
+    ' its grid, and the week cells take theory plus practice, the week keeping each apart.
     <Fact>
     Public Sub KeHoachMonChiTiet_XepTiet_TotalsTheEditedPeriodsAWeek_AndPlacesThem()
         Const namHoc As String = "2074-2075"
@@ -141,7 +141,7 @@ Public Class KeHoachDialogTests
                 Assert.Equal("6", view.GetRowCellValue(h, "T." & plan(1)).ToString)
             End Using
             Assert.Equal("4+2", totals)
-            Assert.Equal(6, CInt(Connect.ExecuteScalar("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " AND ID_kh_tuan = " & plan(1))))
+            Assert.Equal({6, 4, 2}, Connect.SelectTable("SELECT So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " AND ID_kh_tuan = " & plan(1)).Rows(0).ItemArray.Select(Function(o) CInt(o)))
         Finally
             Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)

@@ -189,21 +189,22 @@ Namespace ESS.Bussines
             mPending.Clear()
         End Sub
 
-        Private Sub WriteWeek(ID_kh_mon As Integer, ID_kh_tuan As Integer, So_tiet As Integer)
+        Private Sub WriteWeek(ID_kh_mon As Integer, ID_kh_tuan As Integer, So_tiet As Integer, Optional Thuc_hanh As Integer = 0)
             X("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = @m AND ID_kh_tuan = @t", P("@m", ID_kh_mon), P("@t", ID_kh_tuan))
             If So_tiet > 0 Then
-                X("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh) VALUES (@m, @t, @s, @s, 0)",
-                  P("@m", ID_kh_mon), P("@t", ID_kh_tuan), P("@s", So_tiet))
+                X("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh) VALUES (@m, @t, @s, @lt, @th)",
+                  P("@m", ID_kh_mon), P("@t", ID_kh_tuan), P("@s", So_tiet), P("@lt", So_tiet - Thuc_hanh), P("@th", Thuc_hanh))
             End If
         End Sub
 
-        ' Sets one week cell from a result row (So_tiet_ly_thuyet, So_tiet_thuc_hanh or Tong_tiet) and stores it.
+        ' Sets one week cell from a result row (So_tiet_ly_thuyet + So_tiet_thuc_hanh, or Tong_tiet) and stores it, theory and practice apart.
         Public Sub XepKeHoachThuCong_New(dtSource As DataTable, rResult As DataRow, ID_kh_tuan As Integer)
             Dim ID_kh_mon As Integer = N(rResult("ID_kh_mon"))
             Dim t As DataTable = rResult.Table
-            Dim v As Integer = If(t.Columns.Contains("So_tiet_ly_thuyet"), N(rResult("So_tiet_ly_thuyet")), 0) + If(t.Columns.Contains("So_tiet_thuc_hanh"), N(rResult("So_tiet_thuc_hanh")), 0)
+            Dim th As Integer = If(t.Columns.Contains("So_tiet_thuc_hanh"), N(rResult("So_tiet_thuc_hanh")), 0)
+            Dim v As Integer = If(t.Columns.Contains("So_tiet_ly_thuyet"), N(rResult("So_tiet_ly_thuyet")), 0) + th
             If v = 0 AndAlso t.Columns.Contains("Tong_tiet") Then v = N(rResult("Tong_tiet"))
-            WriteWeek(ID_kh_mon, ID_kh_tuan, v)
+            WriteWeek(ID_kh_mon, ID_kh_tuan, v, th)
             SetCell(dtSource, ID_kh_mon, ID_kh_tuan, If(v > 0, CType(v, Object), DBNull.Value))
         End Sub
 
