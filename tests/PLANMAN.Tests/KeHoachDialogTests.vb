@@ -111,8 +111,8 @@ Public Class KeHoachDialogTests
         End Try
     End Sub
 
-    ' Placing periods by hand on the subject-plan screen (102): the periods a week edited in the dialog are totalled under
-    ' its grid, and the week cells take theory plus practice, the week keeping each apart.
+    ' Placing periods by hand on the subject-plan screen (102): the dialog shows the subject's theory, practice and total
+    ' periods, the periods a week edited in it are totalled under its grid, and the week cells take theory plus practice, the week keeping each apart.
     <Fact>
     Public Sub KeHoachMonChiTiet_XepTiet_TotalsTheEditedPeriodsAWeek_AndPlacesThem()
         Const namHoc As String = "2074-2075"
@@ -122,11 +122,12 @@ Public Class KeHoachDialogTests
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 10)")
         Try
             Assert.True(Program.SignIn("admin"))
-            Dim seen As New List(Of String), totals As String = ""
+            Dim seen As New List(Of String), totals As String = "", subject As String = ""
             Using frm = PlanTests.OpenTermPlan(namHoc, seen),
                   answer = PlanTests.OnModal(seen, Sub(d)
                                                        Dim x = TryCast(d, frmKeHoachMonChiTietXepTiet)
                                                        If x Is Nothing Then Return
+                                                       subject = String.Join("/", {"Tong_so_ly_thuyet", "Tong_so_thuc_hanh", "Tong_so"}.Select(Function(c) x.grvDanhSach.GetRowCellValue(0, c)))
                                                        x.grvDanhSach.SetRowCellValue(0, "So_tiet_thuc_hanh", 2)
                                                        totals = x.lblTong_ly_thuyet.Text & "+" & x.lblTong_thuc_hanh.Text
                                                        x.cmdSave.PerformClick()
@@ -141,6 +142,7 @@ Public Class KeHoachDialogTests
                 Assert.Equal("6", view.GetRowCellValue(h, "T." & plan(1)).ToString)
             End Using
             Assert.Equal("4+2", totals)
+            Assert.Equal("30/10/40", subject)
             Assert.Equal({6, 4, 2}, Connect.SelectTable("SELECT So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " AND ID_kh_tuan = " & plan(1)).Rows(0).ItemArray.Select(Function(o) CInt(o)))
         Finally
             Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)

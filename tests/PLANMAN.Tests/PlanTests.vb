@@ -195,7 +195,8 @@ Public Class PlanTests
         End Try
     End Sub
 
-    ' Copying the focused class's weekly periods to the other classes chosen, for the subjects they plan too.
+    ' Copying the focused class's weekly periods to the other classes chosen, for the subjects they plan too, each week
+    ' keeping its theory and practice periods apart.
     <Fact>
     Public Sub KeHoachMonChiTiet_CopiesAClassesWeeksToTheChosenClasses()
         Const namHoc As String = "2036-2037"
@@ -205,7 +206,7 @@ Public Class PlanTests
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M1', N'Môn sao chép lớp')")
         Dim lops = {"SL-A", "SL-B"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, Khoa_hoc, Ra_truong) VALUES (N'" & t & "', " & idHe & ", " & idCn & ", 36, 0)")).ToArray()
         Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 30)")).ToArray()
-        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & kms(0) & ", " & plan(1) & ", 5)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh) VALUES (" & kms(0) & ", " & plan(1) & ", 5, 3, 2)")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
@@ -223,7 +224,7 @@ Public Class PlanTests
                 frm.barSaoChepKeHoach.PerformClick()
             End Using
             Assert.Equal(6, seen.Count)
-            Assert.Equal(5, CInt(Connect.ExecuteScalar("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & kms(1) & " AND ID_kh_tuan = " & plan(1))))
+            Assert.Equal({5, 3, 2}, Connect.SelectTable("SELECT So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & kms(1) & " AND ID_kh_tuan = " & plan(1)).Rows(0).ItemArray.Select(Function(o) CInt(o)))
         Finally
             Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")

@@ -117,9 +117,13 @@ Namespace ESS.Bussines
             dt.Columns.Add("So_tiet_ly_thuyet", GetType(Integer))
             dt.Columns.Add("So_tiet_thuc_hanh", GetType(Integer))
             dt.Columns.Add("Tong_tiet", GetType(Integer))
+            dt.Columns.Add("Tong_so_ly_thuyet", GetType(Integer))
+            dt.Columns.Add("Tong_so_thuc_hanh", GetType(Integer))
+            dt.Columns.Add("Tong_so", GetType(Integer))
             For Each r As DataRow In dt.Rows
                 r("So_tiet_ly_thuyet") = N(r("Ly_thuyet")) : r("So_tiet_thuc_hanh") = N(r("Thuc_hanh"))
                 r("Tong_tiet") = N(r("Ly_thuyet")) + N(r("Thuc_hanh"))
+                r("Tong_so_ly_thuyet") = N(r("Ly_thuyet")) : r("Tong_so_thuc_hanh") = N(r("Thuc_hanh")) : r("Tong_so") = r("Tong_tiet")
             Next
             Return dt
         End Function
@@ -249,12 +253,12 @@ Namespace ESS.Bussines
             Dim weeks = WeeksBetween(Math.Min(t1, t2), Math.Max(t1, t2))
             If weeks.Count = 0 Then weeks = WeeksBetween(t2, t1)
             Dim ps As New List(Of SqlParameter) From {P("@lop1", lop1), P("@lop2", lop2), P("@Hoc_ky", mHoc_ky), P("@Nam_hoc", mNam_hoc), P("@ID_mon", ID_mon)}
-            Dim src As DataTable = Q("SELECT b.ID_kh_mon AS ID_dich, c.ID_kh_tuan, ISNULL(c.So_tiet, ISNULL(c.So_tiet_ly_thuyet, 0) + ISNULL(c.So_tiet_thuc_hanh, 0)) AS So_tiet FROM PLAN_KeHoachMon a JOIN PLAN_KeHoachMon b ON b.ID_mon = a.ID_mon AND b.Hoc_ky = a.Hoc_ky AND b.Nam_hoc = a.Nam_hoc " &
+            Dim src As DataTable = Q("SELECT b.ID_kh_mon AS ID_dich, c.ID_kh_tuan, ISNULL(c.So_tiet, ISNULL(c.So_tiet_ly_thuyet, 0) + ISNULL(c.So_tiet_thuc_hanh, 0)) AS So_tiet, ISNULL(c.So_tiet_thuc_hanh, 0) AS So_tiet_thuc_hanh FROM PLAN_KeHoachMon a JOIN PLAN_KeHoachMon b ON b.ID_mon = a.ID_mon AND b.Hoc_ky = a.Hoc_ky AND b.Nam_hoc = a.Nam_hoc " &
                 "JOIN PLAN_KehoachMonChiTiet c ON c.ID_kh_mon = a.ID_kh_mon WHERE a.ID_lop = @lop1 AND b.ID_lop = @lop2 AND (@ID_mon = 0 OR a.ID_mon = @ID_mon) " &
                 "AND (@Hoc_ky = 0 OR a.Hoc_ky = @Hoc_ky) AND (@Nam_hoc = '' OR a.Nam_hoc = @Nam_hoc)", ps.ToArray)
             For Each r As DataRow In src.Rows
                 If weeks.Count > 0 AndAlso Not weeks.Contains(N(r("ID_kh_tuan"))) Then Continue For
-                WriteWeek(N(r("ID_dich")), N(r("ID_kh_tuan")), N(r("So_tiet")))
+                WriteWeek(N(r("ID_dich")), N(r("ID_kh_tuan")), N(r("So_tiet")), N(r("So_tiet_thuc_hanh")))
             Next
         End Sub
 
