@@ -23,6 +23,27 @@ Public Class ReportLayoutTests
         End Try
     End Sub
 
+    ' Mono's DateTimePicker turns NoWrap on in the process's one StringFormat.GenericTypographic: a report shown after the
+    ' barred list's date dialog still wraps a long exam note in its column (its row grows past the designed height).
+    <Fact>
+    Public Sub AReportShownAfterTheDateDialog_WrapsALongNoteInItsColumn()
+        Using f As New frmChon_TuNgayDenNgay()
+            f.Show()
+            f.Refresh()
+            Application.DoEvents()
+        End Using
+        Dim dt As New DataTable()
+        For Each c In {"Ma_sv", "Ho_dem", "Ten", "Ten_lop", "Ky_hieu", "Ten_mon", "Ngay_thi", "Ghi_chu_thi", "Ho_ten", "Tieu_de1", "Tieu_de2", "Ngay_thang_nam"}
+            dt.Columns.Add(c)
+        Next
+        Dim note = "Nợ học phí học kỳ I năm học 2026-2027 chưa hoàn thành"
+        dt.Rows.Add("SV1", "Lê Hoàng Phương", "Thảo", "LOP", "M01", "Môn", Nothing, note, "", "", "", "")
+        Dim r As New rptVELVORIA_DanhSachCamThi(dt)
+        r.CreateDocument()
+        Dim b = r.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Single(Function(x) x.Text = note)
+        Assert.True(b.Rect.Height > r.Detail.HeightF + 1, "the note's row is " & b.Rect.Height & " high")
+    End Sub
+
     Private Shared Sub CheckAll()
         Dim t = Function() New DataTable()
         Dim d = Function() New Dictionary(Of String, DataTable)()
