@@ -4,7 +4,8 @@ Imports System.Drawing.Printing
 
 ''' <summary>
 ''' A list report laid out from ReportModel.HeaderTable: the unit's titles, the report title and the
-''' two header lines, a table with one column for each cell (a cell with no field numbers the rows),
+''' two header lines, a table across the page's printable width with one column for each cell, in the
+''' share of its width (a cell with no field numbers the rows),
 ''' the footer sums that the cells ask for, and the signer's block when asked.
 ''' </summary>
 Public Class GarviLin_Report_Complex
@@ -18,7 +19,8 @@ Public Class GarviLin_Report_Complex
         Me.PaperKind = paper
         Me.Landscape = isLandscape
         Me.Margins = pageMargins
-        Dim width As Single = ReportModel.HeaderTable.Values.Sum(Function(c) c.Width)
+        Dim width As Single = Me.PageWidth - Me.Margins.Left - Me.Margins.Right
+        Dim scale As Single = width / ReportModel.HeaderTable.Values.Sum(Function(c) c.Width)
         Dim bold As New Font("Times New Roman", headerFontSize, FontStyle.Bold)
         Dim normal As New Font("Times New Roman", detailFontSize)
 
@@ -34,8 +36,8 @@ Public Class GarviLin_Report_Complex
         Dim bodyRow As New XRTableRow With {.HeightF = 22}
         Dim footerRow As New XRTableRow With {.HeightF = 22}
         For Each cell As CellReport In ReportModel.HeaderTable.Values
-            headerRow.Cells.Add(New XRTableCell With {.Text = cell.Caption, .WidthF = cell.Width, .Font = bold, .TextAlignment = TextAlignment.MiddleCenter})
-            Dim body As New XRTableCell With {.WidthF = cell.Width, .Font = normal, .TextAlignment = cell.Alignment}
+            headerRow.Cells.Add(New XRTableCell With {.Text = cell.Caption, .WidthF = cell.Width * scale, .Font = bold, .TextAlignment = TextAlignment.MiddleCenter})
+            Dim body As New XRTableCell With {.WidthF = cell.Width * scale, .Font = normal, .TextAlignment = cell.Alignment}
             If cell.FieldName = "" Then
                 AddHandler body.BeforePrint, Sub(s, e)
                                                  mRowNumber += 1
@@ -45,7 +47,7 @@ Public Class GarviLin_Report_Complex
                 body.DataBindings.Add("Text", Nothing, cell.FieldName, If(cell.FormatString = "", Nothing, cell.FormatString))
             End If
             bodyRow.Cells.Add(body)
-            Dim footer As New XRTableCell With {.WidthF = cell.Width, .Font = bold, .TextAlignment = cell.Alignment}
+            Dim footer As New XRTableCell With {.WidthF = cell.Width * scale, .Font = bold, .TextAlignment = cell.Alignment}
             If cell.FieldName <> "" AndAlso (cell.Summary = "Sum" OrElse cell.Summary = "Count") Then
                 Dim field As String = cell.FieldName
                 Dim func As String = cell.Summary

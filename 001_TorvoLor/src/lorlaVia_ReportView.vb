@@ -32,9 +32,12 @@ Public Class lorlaVia_ReportView
     Public Function CreateReport(ByVal groupField As String) As XtraReport
         ReportModel.GetReportHeader(mUser.ID_dv, mUser.UserID)
         ReportModel.Init()
+        Dim detail As New Font("Times New Roman", 9)
         For Each col As DataColumn In mData.Table.Columns
             If col.ColumnName <> groupField Then
-                ReportModel.HeaderTable.Add(col.ColumnName, New CellReport(col.Caption, 90, col.ColumnName, "", TextAlignment.MiddleLeft, ""))
+                ' 90 wide, or as wide as the column's longest word needs (in hundredths of an inch), so that a date range stays whole.
+                Dim need As Integer = mData.Cast(Of DataRowView)().SelectMany(Function(r) r(col.ColumnName).ToString().Split(" "c)).Distinct().Select(Function(w) TextRenderer.MeasureText(w, detail).Width).DefaultIfEmpty(0).Max() * 100 \ 96
+                ReportModel.HeaderTable.Add(col.ColumnName, New CellReport(col.Caption, Math.Max(90, need), col.ColumnName, "", TextAlignment.MiddleLeft, ""))
             End If
         Next
         Dim lines As String() = mTitles.Where(Function(t) Not String.IsNullOrEmpty(t)).ToArray()

@@ -44,6 +44,26 @@ Public Class ReportLayoutTests
         Assert.True(b.Rect.Height > r.Detail.HeightF + 1, "the note's row is " & b.Rect.Height & " high")
     End Sub
 
+    ' GarviLin_Report_Complex takes its columns' widths from its callers (502's cancelled classes hand it 920 on a portrait A4,
+    ' 302's timetable 90 a column): the table fills the page's printable width, each column keeping its share of the callers'.
+    <Fact>
+    Public Sub ComplexReport_FitsTheCallersColumnsInThePage_KeepingTheirProportions()
+        Dim widths As Single() = {50, 200, 280, 70, 70, 70, 90, 90}
+        TorvoLor.ReportModel.Init()
+        For i = 0 To widths.Length - 1
+            TorvoLor.ReportModel.HeaderTable.Add("C" & i, New TorvoLor.CellReport("Cột " & i, widths(i), If(i = 0, "", "C" & i), "", DevExpress.XtraPrinting.TextAlignment.MiddleLeft, ""))
+        Next
+        Dim r As New TorvoLor.GarviLin_Report_Complex(Printing.PaperKind.A4, False, New Printing.Margins(45, 30, 30, 30), 40, "TIÊU ĐỀ", "Trái", "", False, 10, 10)
+        Dim width = r.PageWidth - r.Margins.Left - r.Margins.Right
+        Dim faults As New List(Of String)
+        For Each band In r.Bands
+            Check(band.Name, band, width, faults)
+        Next
+        Assert.Empty(faults.Where(Function(f) Not f.EndsWith("has no text")))
+        Dim cells = r.Bands.OfType(Of DetailBand)().Single().Controls.OfType(Of XRTable)().Single().Rows(0).Cells.Cast(Of XRTableCell)()
+        Assert.Equal(widths.Select(Function(w) Math.Round(w / widths.Sum(), 3)), cells.Select(Function(c) Math.Round(c.WidthF / width, 3)))
+    End Sub
+
     Private Shared Sub CheckAll()
         Dim t = Function() New DataTable()
         Dim d = Function() New Dictionary(Of String, DataTable)()
