@@ -170,6 +170,10 @@ Public Class TimetableClashTests
                 Dim tb = frm.InBaoCao_TKB_TinChi(1, "2099-2100", 0)
                 Assert.Equal({"TC-M(N1)||", "TC-M(N1)|Thứ 5(1-3)|TC-P1", "TC-M(N2)|Thứ 3(1-3)|TC-P1"},
                              tb.Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_lop_tc") & "|" & r("Thoi_gian") & "|" & r("Phong_hoc")).ToArray())
+                ' As printed, a session's dates (TuDen_Ngay) fit on one line of their column.
+                Dim rep = New TorvoLor.lorlaVia_ReportView(gobjUser, "", tb.DefaultView, "T", "", "", "", "", "", "").CreateReport("Bo_mon")
+                Dim cell = rep.Bands.OfType(Of DevExpress.XtraReports.UI.DetailBand)().Single().Controls.OfType(Of DevExpress.XtraReports.UI.XRTable)().Single().Rows(0).Cells(2)
+                Assert.True(TextRenderer.MeasureText(tb.Rows(0)("TuDen_Ngay").ToString(), cell.Font).Width * 100 / 96 < cell.WidthF, cell.WidthF.ToString())
             End Using
         Finally
             Remove(k)
