@@ -142,7 +142,7 @@ Namespace DevExpress.XtraPrinting
         Friend Shared Function MakeFormat(a As TextAlignment, wrap As Boolean) As StringFormat
             Dim sf As New StringFormat(StringFormat.GenericTypographic)
             ' Set whole, not from GenericTypographic's: that format is one for the whole process, and Mono's DateTimePicker sets its NoWrap.
-            sf.FormatFlags = StringFormatFlags.FitBlackBox Or StringFormatFlags.LineLimit Or StringFormatFlags.MeasureTrailingSpaces Or If(wrap, CType(0, StringFormatFlags), StringFormatFlags.NoWrap)
+            sf.FormatFlags = StringFormatFlags.FitBlackBox Or StringFormatFlags.MeasureTrailingSpaces Or If(wrap, CType(0, StringFormatFlags), StringFormatFlags.NoWrap)
             sf.Trimming = StringTrimming.None
             Dim name = a.ToString()
             sf.LineAlignment = If(name.StartsWith("Top"), StringAlignment.Near, If(name.StartsWith("Middle"), StringAlignment.Center, StringAlignment.Far))
