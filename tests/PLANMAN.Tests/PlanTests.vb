@@ -158,6 +158,32 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' "Kế hoạch: Tổng tiết" and "Còn lại": a subject's planned periods (each kind once when none is chosen for the total), less
+    ' those its weeks already hold, in total and by kind.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ShowsTheTotalPeriods_AndThoseLeftToPlace()
+        Const namHoc As String = "2010-2011"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TTC-LOP1', 10, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TTC-M1', N'Môn còn lại')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 20, 10)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh) VALUES (" & idKhMon & ", " & plan(1) & ", 8, 6, 2), (" & idKhMon & ", " & plan(2) & ", 8, 8, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenTermPlan(namHoc, New List(Of String))
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = idKhMon)
+                Assert.Equal({"30", "14", "6", "8"}, {"Tong_tiet", "Tong_tiet_con_lai", "Ly_thuyet_con_lai", "Thuc_hanh_con_lai"}.Select(Function(f) view.GetRowCellDisplayText(h, f)))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' A digit typed over the selected week cells of a subject places that many periods in each of those weeks, kept on Save.
     <Fact>
     Public Sub KeHoachMonChiTiet_PlacesTypedPeriodsInTheSelectedWeeks_AndSavesThem()

@@ -271,7 +271,22 @@ Namespace ESS.Bussines
 
         Public Function Baocao_KehoachMon_Chitiet_new2(ID_khs As String, Hoc_ky As Integer, Nam_hoc As String, dsID_lops As String, Tu_tuan As Integer, Den_tuan As Integer,
                                                        LichThi As Boolean, ID_he As Integer, Khoa_hoc As Integer, HienThiKeHoachLop As Boolean) As DataTable
-            Return Baocao_KehoachMon_Chitiet(ID_khs, Hoc_ky, Nam_hoc, dsID_lops, Tu_tuan, Den_tuan, LichThi, ID_he, Khoa_hoc, HienThiKeHoachLop)
+            ' The screen's Kế hoạch / Còn lại bands: Tong_tiet counts the kinds of period chosen in Plan_KeHoachMonLuaChonTongTiet by their He_so (each kind
+            ' once when none is chosen); <kind>_con_lai and Tong_tiet_con_lai are the plan's periods less those already placed in its weeks.
+            Dim dt As DataTable = Baocao_KehoachMon_Chitiet(ID_khs, Hoc_ky, Nam_hoc, dsID_lops, Tu_tuan, Den_tuan, LichThi, ID_he, Khoa_hoc, HienThiKeHoachLop)
+            Dim loai = {"Ly_thuyet", "Thuc_hanh", "Bai_tap", "Bai_tap_lon", "Thao_luan", "Thi_nghiem", "Thuc_tap", "Kiem_tra", "Tu_hoc", "Tich_hop"}
+            Dim tl As DataTable = New KehoachMonChiTiet_DAL().Load_Plan_KeHoachMonLuaChonTongTiet()
+            For Each c In loai.Select(Function(l) l & "_con_lai").Concat({"Tong_tiet", "Tong_tiet_con_lai"}) : dt.Columns.Add(c, GetType(Integer)) : Next
+            Dim ps As New List(Of SqlParameter)
+            Dim placed As DataTable = Q("SELECT ID_kh_mon, SUM(ISNULL(So_tiet_ly_thuyet, So_tiet)) AS Ly_thuyet, SUM(So_tiet_thuc_hanh) AS Thuc_hanh, SUM(ISNULL(So_tiet, ISNULL(So_tiet_ly_thuyet, 0) + ISNULL(So_tiet_thuc_hanh, 0))) AS Tong_tiet " &
+                "FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & InList("km", String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) r("ID_kh_mon").ToString)), ps) & ") GROUP BY ID_kh_mon", ps.ToArray)
+            For Each r As DataRow In dt.Rows
+                Dim p As DataRow = placed.Select("ID_kh_mon = " & N(r("ID_kh_mon"))).FirstOrDefault
+                r("Tong_tiet") = If(tl.Rows.Count = 0, loai.Sum(Function(l) N(r(l))), CInt(Math.Round(tl.Rows.Cast(Of DataRow).Where(Function(t) loai.Contains(Str(t("Loai_tiet")))).Sum(Function(t) N(r(Str(t("Loai_tiet")))) * If(IsNumeric(t("He_so")), CDbl(t("He_so")), 1)))))
+                For Each l In loai : r(l & "_con_lai") = N(r(l)) - If(p IsNot Nothing AndAlso placed.Columns.Contains(l), N(p(l)), 0) : Next
+                r("Tong_tiet_con_lai") = N(r("Tong_tiet")) - If(p Is Nothing, 0, N(p("Tong_tiet")))
+            Next
+            Return dt
         End Function
 
         Public Function Baocao_KehoachMon_Chitiet_new3(Tu_nam As Integer, Den_nam As Integer, Hoc_ky As Integer, Nam_hoc As String, dsID_lops As String, Tu_tuan As Integer, Den_tuan As Integer,
