@@ -277,15 +277,22 @@ Public Class frmKeHoachMonChuyenNganh
                     Dim soTiet_TH As Integer = IIf(currKeHoach.Thuc_hanh_con_lai >= So_tiet_thuc_hanh, So_tiet_thuc_hanh, currKeHoach.Thuc_hanh_con_lai)
                     _BLL.SetValue(currKeHoach, TuanThu, soTiet_LT, soTiet_TH)
                     ' Changes are held in _BLL and the grid only; nothing is stored until Save.
-                    grvDanhSach.SetRowCellValue(RowSelected(I), cellSeletedRowArr(Index).FieldName, currKeHoach.SelectKeHoachChiTiet(TuanThu).Noi_dung)
+                    grvDanhSach.SetRowCellValue(RowSelected(I), cellSeletedRowArr(Index).FieldName, soTiet_LT + soTiet_TH)
                     ' A course's Noi_dung shows only under the column of its own semester, and
                     ' Con_lai is blank when nothing remains.
-                    grvDanhSach.SetRowCellValue(RowSelected(I), "Hoc_ky_1", IIf(currKeHoach.Hoc_ky = 1, currKeHoach.Noi_dung, String.Empty))
-                    grvDanhSach.SetRowCellValue(RowSelected(I), "Hoc_ky_2", IIf(currKeHoach.Hoc_ky = 2, currKeHoach.Noi_dung, String.Empty))
+                    grvDanhSach.SetRowCellValue(RowSelected(I), "Hoc_ky_1", IIf(currKeHoach.Hoc_ky = 1, currKeHoach.Ly_thuyet + currKeHoach.Thuc_hanh - currKeHoach.Con_lai, String.Empty))
+                    grvDanhSach.SetRowCellValue(RowSelected(I), "Hoc_ky_2", IIf(currKeHoach.Hoc_ky = 2, currKeHoach.Ly_thuyet + currKeHoach.Thuc_hanh - currKeHoach.Con_lai, String.Empty))
                     grvDanhSach.SetRowCellValue(RowSelected(I), "Con_lai", IIf(currKeHoach.Con_lai > 0, currKeHoach.Con_lai, String.Empty))
                 End If
             Next
         Next
+    End Sub
+
+    ' A week's cell and the term's (K1/K2) hold the periods placed, which the group rows sum; they show them as lecture + practice ("7+3TH").
+    Private Sub grvDanhSach_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles grvDanhSach.CustomColumnDisplayText
+        If e.ListSourceRowIndex < 0 OrElse Not IsNumeric(e.Value) OrElse Not (e.Column.FieldName.StartsWith("T_") OrElse e.Column.FieldName.StartsWith("Hoc_ky_")) Then Exit Sub
+        Dim k = _BLL.SelectKeHoach(_dtSource.DefaultView(e.ListSourceRowIndex)("PLAN_KeHoachMonChuyenNganh_ID"))
+        e.DisplayText = If(e.Column.FieldName.StartsWith("T_"), k.SelectKeHoachChiTiet(CInt(e.Column.FieldName.Substring(2))).Noi_dung, k.Noi_dung)
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click

@@ -58,6 +58,53 @@ Public Class KeHoachDialogTests
         End Try
     End Sub
 
+    ' 103's group rows add up each week's and each term's periods placed, practice ones too, while the cells show them as "7+3TH".
+    <Fact>
+    Public Sub KeHoachMonChuyenNganh_GroupRowsSumTheWeeksTheoryAndPracticePeriods()
+        Dim nam = Date.Today.Year + 5
+        Dim namHoc = nam & "-" & (nam + 1)
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN tổng tuần')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'NTT-M1', N'Môn tổng thực hành')")
+        Dim lops = {1, 2}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_chuyen_nganh, Khoa_hoc, Ra_truong) VALUES (N'NTT-LOP" & i & "', " & idCn & ", 30, 0)")).ToArray()
+        Dim kms = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 14, 6)")).ToArray()
+        Dim groupText = GetType(DevExpress.XtraGrid.Views.Base.ColumnView).GetMethod("GroupText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim shown As New List(Of String)
+            Using frm As New frmKeHoachMonChuyenNganh(),
+                  answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      Dim n = CType(d, frmKeHoachMonChuyenNganh_NhapSoTiet)
+                                                                      For Each s In n._source
+                                                                          s.So_tiet_ly_thuyet_tuan_temp = 7 : s.So_tiet_thuc_hanh_tuan_temp = 3
+                                                                      Next
+                                                                      n.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of Button)().First(Function(b) b.Text = "Đồng ý").PerformClick()
+                                                                  End Sub)
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = nam
+                frm.cmbHocKy.SelectedValue = 1
+                frm.btnLoad.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim rows = Enumerable.Range(0, view.DataRowCount).Where(Function(i) CStr(view.GetRowCellValue(i, "Ten_mon")) = "Môn tổng thực hành").ToArray()
+                view.ClearSelection()
+                For Each h In rows
+                    view.SelectCell(h, view.Columns("T_" & plan(1)))
+                    view.SelectCell(h, view.Columns("T_" & plan(2)))
+                Next
+                KeyPress(frm.grcDanhSach.Controls.OfType(Of DataGridView)().First(), "7"c)
+                shown.Add(view.GetRowCellDisplayText(rows(0), "T_" & plan(1)) & " " & view.GetRowCellDisplayText(rows(0), "Hoc_ky_1"))
+                shown.AddRange(Enumerable.Range(0, view.RowCount).Select(Function(i) view.GetVisibleRowHandle(i)).Where(Function(h) view.IsGroupRow(h)).Select(Function(h) CStr(groupText.Invoke(view, {h}))).Where(Function(t) t.StartsWith("Chuyên ngành: CN tổng tuần")))
+            End Using
+            Assert.Equal({"7+3TH 14+6TH", "Chuyên ngành: CN tổng tuần 0, 40, 0, 0, 20, 20"}, shown)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Term timetable export (menu 207): the system filter keeps its classes' subjects, the department filter its subjects,
     ' and Delete over a subject's selected weeks (confirmed) removes its periods there.
     <Fact>

@@ -28,16 +28,17 @@ Namespace ESS
             Next
         End Sub
 
-        ' One row per plan: names, credits, K1/K2 (periods placed, by term), Con_lai and T_<ID_kh_tuan> per planned week.
+        ' One row per plan: names, credits, K1/K2 (periods placed, by term), Con_lai and T_<ID_kh_tuan> per planned week (lecture and practice periods
+        ' together: the screen's group rows add them up and its cells show them apart).
         Public Function DataKeHoach() As DataTable
             Dim dt As DataTable = mData.Copy
             For Each c In {"Hoc_ky_1", "Hoc_ky_2", "Con_lai"} : dt.Columns.Add(c, GetType(String)) : Next
             For Each r As DataRow In dt.Rows
                 Dim k = mList(Bussines.N(r("PLAN_KeHoachMonChuyenNganh_ID")))
-                r("Hoc_ky_1") = If(k.Hoc_ky = 1, k.Noi_dung, "") : r("Hoc_ky_2") = If(k.Hoc_ky = 2, k.Noi_dung, "") : r("Con_lai") = If(k.Con_lai > 0, k.Con_lai.ToString, "")
+                r("Hoc_ky_1") = If(k.Hoc_ky = 1, CStr(k.Ly_thuyet + k.Thuc_hanh - k.Con_lai), "") : r("Hoc_ky_2") = If(k.Hoc_ky = 2, CStr(k.Ly_thuyet + k.Thuc_hanh - k.Con_lai), "") : r("Con_lai") = If(k.Con_lai > 0, k.Con_lai.ToString, "")
                 For Each c In k.ChiTiet
                     If Not dt.Columns.Contains("T_" & c.Tuan_thu) Then dt.Columns.Add("T_" & c.Tuan_thu, GetType(String))
-                    r("T_" & c.Tuan_thu) = c.Noi_dung
+                    r("T_" & c.Tuan_thu) = c.So_tiet_ly_thuyet + c.So_tiet_thuc_hanh
                 Next
             Next
             Return dt

@@ -810,7 +810,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 txt = Convert.ToString(v)
             End If
             If Host IsNot Nothing OrElse rowHandle <> GridControl.InvalidRowHandle Then
-                Dim e As New CustomColumnDisplayTextEventArgs(c, v, txt, rowHandle)
+                Dim e As New CustomColumnDisplayTextEventArgs(c, v, txt, If(rowHandle >= 0, GetDataSourceRowIndex(rowHandle), -1))
                 RaiseEvent CustomColumnDisplayText(Me, e)
                 txt = e.DisplayText
             End If
