@@ -30,10 +30,13 @@ Public Class frmKeHoachMonChuyenNganh_NhapSoTiet
         Next
         grd.DataSource = _source
         Dim captions = {"ID", "Học kỳ", "LT còn lại", "TH còn lại", "Số tiết LT/tuần", "Số tiết TH/tuần"}
-        For i As Integer = 0 To grd.Columns.Count - 1
-            grd.Columns(i).HeaderText = captions(i)
-            grd.Columns(i).ReadOnly = i < 4
-        Next
+        ' The grid makes its columns from _source once it is bound on the form.
+        AddHandler grd.DataBindingComplete, Sub()
+                                                For i As Integer = 0 To grd.Columns.Count - 1
+                                                    grd.Columns(i).HeaderText = captions(i)
+                                                    grd.Columns(i).ReadOnly = i < 4
+                                                Next
+                                            End Sub
         Dim pnl As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 36, .FlowDirection = FlowDirection.RightToLeft}
         Dim btnHuy As New Button With {.Text = "Hủy", .DialogResult = DialogResult.Cancel}
         Dim btnOK As New Button With {.Text = "Đồng ý"}

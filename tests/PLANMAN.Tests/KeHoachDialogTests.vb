@@ -15,7 +15,7 @@ Public Class KeHoachDialogTests
     End Sub
 
     ' Specialisations' plan (menu 103): a digit typed over the weeks of a subject with practice periods asks the theory and
-    ' practice periods a week, placed until the plan's periods run out and saved.
+    ' practice periods a week (the dialog's columns named, those of what remains read-only), placed until the plan's periods run out and saved.
     <Fact>
     Public Sub KeHoachMonChuyenNganh_AsksTheoryAndPracticePeriodsAWeek_ForASubjectWithPractice()
         Dim nam = Date.Today.Year + 5
@@ -26,11 +26,12 @@ Public Class KeHoachDialogTests
         Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 4, 3)")
         Try
             Assert.True(Program.SignIn("admin"))
-            Dim seen As New List(Of String)
+            Dim seen As New List(Of String), columns As String = ""
             Using frm As New frmKeHoachMonChuyenNganh(),
                   answer = PlanTests.OnModal(seen, Sub(d)
                                                        Dim n = TryCast(d, frmKeHoachMonChuyenNganh_NhapSoTiet)
                                                        If n Is Nothing Then Return
+                                                       columns = String.Join(",", n.Controls.OfType(Of DataGridView)().Single().Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText & If(c.ReadOnly, "*", "")))
                                                        n._source(0).So_tiet_ly_thuyet_tuan_temp = 2
                                                        n._source(0).So_tiet_thuc_hanh_tuan_temp = 2
                                                        n.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.OfType(Of Button)().First(Function(b) b.Text = "Đồng ý").PerformClick()
@@ -48,6 +49,7 @@ Public Class KeHoachDialogTests
                 frm.btnSave.PerformClick()
             End Using
             Assert.Equal(2, seen.Count)
+            Assert.Equal("ID*,Học kỳ*,LT còn lại*,TH còn lại*,Số tiết LT/tuần,Số tiết TH/tuần", columns)
             Assert.Equal({plan(1) & ":2:2", plan(2) & ":2:1"}, Connect.SelectTable("SELECT ID_kh_tuan, So_tiet_ly_thuyet, So_tiet_thuc_hanh FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " ORDER BY ID_kh_tuan").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)))
         Finally
             Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
