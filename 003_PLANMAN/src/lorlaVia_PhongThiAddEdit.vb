@@ -102,6 +102,7 @@ Public Class lorlaVia_PhongThiAddEdit
 
     Private Sub btnLuu_Click(sender As Object, e As EventArgs) Handles btnLuu.Click
         Try
+            dtpNgay_thi.Value = dtpNgay_thi.Value.Date ' Ngay_thi holds the date alone: the exam lists match it by date
             If mEdit Then
                 ' In edit mode the caller must have filled liPhong first. The same field values
                 ' are written to every sitting ID in the list, and an empty list runs no update.

@@ -101,6 +101,7 @@ Public Class lorlaVia_ToChucThiAddEdit
 
             Dim iKyDangKy As Integer = 0
             Dim iHinhThucThi As Integer = 0
+            dtpNgay_thi.Value = dtpNgay_thi.Value.Date ' Ngay_thi holds the date alone: the exam lists match it by date
 
             ' A cleared or non-numeric selection is saved as 0.
             If IsNumeric(luKyDangKy.EditValue) Then

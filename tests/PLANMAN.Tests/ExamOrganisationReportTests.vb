@@ -177,6 +177,44 @@ Public Class ExamOrganisationReportTests
         End Try
     End Sub
 
+    ' VELVORIA's lists group a room's candidates by its exam date: an exam made in 401's dialog, whose date
+    ' picker holds a time of day, still lists the candidates of its room.
+    <Theory>
+    <InlineData("btnInDanhSachDuThiKetThucHocPhan_VELVORIA")>
+    <InlineData("btnInDanhSachDuThiKetThucHocPhanPhongMay_VELVORIA")>
+    Public Sub ToChucThiDanhSach_VELVORIA_PrintItem_ListsTheCandidatesOfAnExamMadeInTheDialog(item As String)
+        Dim ids = NewNumberedExam()
+        Dim saved = mdlCommon.gMa_truong
+        Try
+            Using frm = OpenExamList("VELVORIA")
+                Using m As New ExamOrganisationTests.Modal(Sub(f)
+                                                               Dim d = TryCast(f, lorlaVia_ToChucThiAddEdit)
+                                                               If d Is Nothing Then Return
+                                                               d.luMon.EditValue = ids(0)
+                                                               d.dtpNgay_thi.Value = New Date(Year, 12, 21, 9, 30, 0)
+                                                               d.txtSoPhong.Value = 1
+                                                               d.btnLuu.PerformClick()
+                                                           End Sub)
+                    frm.btnThemToChucThi.PerformClick()
+                End Using
+                ' the new exam takes the credit class, and its room the candidates
+                Dim idThi = CInt(Connect.ExecuteScalar("SELECT ID_thi FROM MARK_TochucThi_TC WHERE ID_mon = " & ids(0) & " AND ID_thi <> " & ids(1)))
+                Connect.Execute("UPDATE MARK_TochucThi_TC SET Ky_dang_ky = 9045, ID_lop_tcs = N'" & ids(9) & "' WHERE ID_thi = " & idThi)
+                Connect.Execute("UPDATE MARK_TochucThiChiTiet_TC SET ID_phong_thi = (SELECT ID_phong_thi FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main = " & idThi & ") WHERE ID_thi = " & ids(1))
+                Dim exams = CType(frm.grcDanhSach.DataSource, DataTable)
+                Dim row = exams.Select("ID_thi = " & idThi)(0)
+                row("Chon") = True
+                frm.grvDanhSach.SelectRow(exams.Rows.IndexOf(row))
+                Assert.Contains("TCT1", Preview(frm, item))
+            End Using
+        Finally
+            mdlCommon.gMa_truong = saved
+            Connect.Execute("DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_thi_main IN (SELECT ID_thi FROM MARK_TochucThi_TC WHERE ID_mon = " & ids(0) & ")")
+            Connect.Execute("DELETE FROM MARK_TochucThi_TC WHERE ID_mon = " & ids(0) & " AND ID_thi <> " & ids(1))
+            DeleteNumberedExam(ids)
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("print_BangDoiChieuSBD_Phach", "BRILERIX", "PH1")>
     <InlineData("print_BangDoiChieuSBD_Phach", "BELTAREX", "PH1")>
