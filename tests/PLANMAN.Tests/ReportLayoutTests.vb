@@ -103,6 +103,8 @@ Public Class ReportLayoutTests
             If TypeOf c Is XRTable Then
                 For Each cell In boxes.Keys.Where(Function(x) x.Row.Table Is c)
                     If cell.WidthF <= 0 OrElse cell.HeightF <= 0 Then faults.Add(where & ": cell " & cell.Name & " has no size")
+                    ' A start time cell holds '13 giờ 00' on one line (it needs some 54 units).
+                    If cell.DataBindings.Any(Function(x) x.DataMember = "Gio_bat_dau") AndAlso cell.WidthF < 58 Then faults.Add(where & ": start time cell " & cell.Name & " is " & cell.WidthF & " wide")
                     Dim b = boxes(cell)
                     Dim continued = boxes.Any(Function(a) HasText(a.Key) AndAlso a.Value.Top < b.Top AndAlso a.Value.Bottom >= b.Top - 0.5 AndAlso
                                                   a.Value.Left <= b.Left + 0.5 AndAlso a.Value.Right >= b.Right - 0.5)
