@@ -84,6 +84,47 @@ Public Class GridScreenTests
         End Try
     End Sub
 
+    ' (Menu 228) The auto filter row's Xoá, clicked with a data row focused, acts on no row: nothing is asked or deleted.
+    <Fact>
+    Public Sub DanhMucGioHoc_TheFilterRowsDelete_LeavesTheFocusedRow()
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (93, N'Ca sáng')")
+        Connect.Execute("INSERT INTO dmGioHoc (Tiet, Ca, Gio_bat_dau) VALUES (96, 93, N'6 giờ 00')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioHoc(), answer As New Dialogs("Yes")
+                frm.Show()
+                ClickCell(frm.grvDanhSach, RowOf(frm.grvDanhSach, "Tiet_ID", 96), frm.GridColumn5)
+                ClickCell(frm.grvDanhSach, DevExpress.XtraGrid.GridControl.AutoFilterRowHandle, frm.GridColumn8)
+                Assert.Empty(answer.Seen)
+            End Using
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM dmGioHoc WHERE Ca = 93")))
+        Finally
+            Connect.Execute("DELETE FROM dmGioHoc WHERE Ca = 93")
+            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca = 93")
+        End Try
+    End Sub
+
+    ' (Menu 413) The filter row's Thêm (a button editor with its text disabled) adds an exam slot.
+    <Fact>
+    Public Sub DanhMucGioThi_AddsASlotByTheFilterRowsButton()
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (95, N'Ca thi lọc')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioThi()
+                frm.Show()
+                DirectoryScreenTests.Steps(Sub() ClickCell(frm.grvDanhSach, DevExpress.XtraGrid.GridControl.AutoFilterRowHandle, frm.GridColumn6), "",
+                    Sub(d As lorlaVia_DanhMucGioThi_Item)
+                        d.nrTiet.Value = 88
+                        d.luCa.EditValue = 95
+                        d.btnLuu.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM dmGioThi WHERE Tiet = 87 AND Ca = 95")))
+        Finally
+            Connect.Execute("DELETE FROM dmGioThi WHERE Ca = 95" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 95")
+        End Try
+    End Sub
+
     ' (Menu 605) Subjects picked with the mouse in the look-ups' drop-downs are saved as the equivalence.
     <Fact>
     Public Sub MonTuongDuong_SubjectsPickedByMouseInTheDropDown_AreSaved()

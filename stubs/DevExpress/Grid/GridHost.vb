@@ -683,7 +683,11 @@ Namespace DevExpress.XtraGrid
             MyBase.OnCellMouseClick(e)
             If _view Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             If e.RowIndex < _offset Then
-                If e.Button = MouseButtons.Left Then BeginInvoke(New MethodInvoker(Sub() If ShowEditorAt(e.RowIndex, e.ColumnIndex, Nothing) Then PressButtonAt(New Point(e.X, e.Y))))
+                ' the filter row takes the focus (no data row is focused) before its editor and buttons act
+                If e.Button = MouseButtons.Left Then BeginInvoke(New MethodInvoker(Sub()
+                                                                                        _view.SetFocused(GridControl.AutoFilterRowHandle, False)
+                                                                                        If _view.FocusedRowHandle = GridControl.AutoFilterRowHandle AndAlso ShowEditorAt(e.RowIndex, e.ColumnIndex, Nothing) Then PressButtonAt(New Point(e.X, e.Y))
+                                                                                    End Sub))
                 Return
             End If
             Dim h = HandleAt(e.RowIndex)
@@ -854,7 +858,8 @@ Namespace DevExpress.XtraGrid
             Dim item As RepositoryItem
             If filter Then
                 If CheckItem(gc) IsNot Nothing OrElse Not gc.OptionsFilter.AllowAutoFilter Then Return False
-                item = If(ButtonCell(gc), New RepositoryItemTextEdit())
+                ' a button editor keeps its buttons there, whatever its text style; other columns (spin and time editors too) filter through a text editor
+                item = If(gc.ColumnEdit IsNot Nothing AndAlso gc.ColumnEdit.GetType() Is GetType(RepositoryItemButtonEdit), gc.ColumnEdit, New RepositoryItemTextEdit())
             Else
                 If Not _view.IsDataRow(h) OrElse CheckItem(gc) IsNot Nothing OrElse Not (CanEdit(gc) OrElse ButtonsOnly(gc)) Then Return False
                 If Not _view.OnShowingEditor() Then Return False
@@ -985,7 +990,7 @@ Namespace DevExpress.XtraGrid
                     Return
                 End If
                 If e.RowIndex < _offset Then
-                    If ButtonCell(_cols(e.ColumnIndex)) IsNot Nothing Then PaintButtons(e, ButtonCell(_cols(e.ColumnIndex)), True)
+                    If ButtonCell(_cols(e.ColumnIndex).ColumnEdit) IsNot Nothing Then PaintButtons(e, ButtonCell(_cols(e.ColumnIndex).ColumnEdit), True)
                     If CheckItem(_cols(e.ColumnIndex)) IsNot Nothing Then
                         e.Paint(e.ClipBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border)
                         e.Handled = True
@@ -1018,20 +1023,21 @@ Namespace DevExpress.XtraGrid
                     End If
                 End If
                 If merge <> 0 Then PaintCell(e, text, Nothing, merge)
-                Dim be = TryCast(gc.ColumnEdit, RepositoryItemButtonEdit)
+                Dim ce = gc.ColumnEdit
+                Dim be = TryCast(ce, RepositoryItemButtonEdit)
                 If be IsNot Nothing AndAlso gc.ShowButtonMode = ShowButtonModeEnum.ShowAlways AndAlso be.Buttons.Count > 0 AndAlso Not TypeOf be Is RepositoryItemPopupBase Then
                     PaintButtons(e, be, False)
-                ElseIf ButtonCell(gc) IsNot Nothing Then
-                    PaintButtons(e, ButtonCell(gc), True)
+                ElseIf ButtonCell(ce) IsNot Nothing Then
+                    PaintButtons(e, ButtonCell(ce), True)
                 End If
             Catch ex As Exception
                 ' a handler's error while painting must not break the grid's painting
             End Try
         End Sub
 
-        ''' The column's button editor when its text box is hidden: its buttons fill every cell, the auto filter row's too.
-        Private Shared Function ButtonCell(gc As GridColumn) As RepositoryItemButtonEdit
-            Dim be = TryCast(gc.ColumnEdit, RepositoryItemButtonEdit)
+        ''' A button editor whose text box is hidden: its buttons fill the cell (the auto filter row's too).
+        Private Shared Function ButtonCell(item As RepositoryItem) As RepositoryItemButtonEdit
+            Dim be = TryCast(item, RepositoryItemButtonEdit)
             If be Is Nothing OrElse be.TextEditStyle <> DevExpress.XtraEditors.Controls.TextEditStyles.HideTextEditor OrElse be.Buttons.Count = 0 OrElse TypeOf be Is RepositoryItemPopupBase Then Return Nothing
             Return be
         End Function
