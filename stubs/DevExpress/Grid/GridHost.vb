@@ -1023,7 +1023,8 @@ Namespace DevExpress.XtraGrid
                     End If
                 End If
                 If merge <> 0 Then PaintCell(e, text, Nothing, merge)
-                Dim ce = gc.ColumnEdit
+                ' the row's own editor (CustomRowCellEdit) is drawn
+                Dim ce = _view.OnCustomRowCellEdit(h, gc, gc.ColumnEdit)
                 Dim be = TryCast(ce, RepositoryItemButtonEdit)
                 If be IsNot Nothing AndAlso gc.ShowButtonMode = ShowButtonModeEnum.ShowAlways AndAlso be.Buttons.Count > 0 AndAlso Not TypeOf be Is RepositoryItemPopupBase Then
                     PaintButtons(e, be, False)
