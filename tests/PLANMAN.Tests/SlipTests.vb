@@ -175,6 +175,73 @@ Public Class SlipTests
         End Try
     End Sub
 
+    ' Delete pressed in a flex grid with the selection on the cell (row r) of column name.
+    Private Shared Sub DeleteOn(fg As C1.Win.C1FlexGrid.C1FlexGrid, r As Integer, name As String)
+        fg.Select(r, fg.Cols(name).Index)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(fg, {New KeyEventArgs(Keys.Delete)})
+    End Sub
+
+    ' Menu 208: Delete on a plan's "Giáo viên" cell takes its lecturer away; Lưu stores the plan without one.
+    <Fact>
+    Public Sub PhanGiaoVien_DeleteOnTheLecturerCell_TakesThePlansLecturerAway()
+        Const namHoc As String = "2078-2079"
+        Dim idKh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLop = Id("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'SL-LOP2', 0)")
+        Dim idMon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M2', N'Môn phân giảng SL')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'SL-GV2', N'SL-GV2', N'Giảng viên xoá', 1)")
+        Dim idKhMon = Id("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, N'SL-GV2')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmPhanGiaoVien()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                DeleteOn(frm.fgLop, 1, "Ho_ten")
+                Assert.Equal("", frm.fgLop(1, "Ho_ten"))
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: Đã lưu thành công !"}, seen)
+            Assert.True(IsDBNull(Connect.ExecuteScalar("SELECT ID_cb FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'SL-GV2'")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
+    ' Menu 209: the campus filter keeps the class of the chosen campus; Delete on its "Ca học" cell keeps its room, on its
+    ' "Tên phòng" cell clears it, and Lưu stores the class without a room.
+    <Fact>
+    Public Sub PhanPhongHocLyThuyet_DeleteOnTheRoomCell_ClearsTheClassesRoom()
+        Dim idCoSo = Id("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'Cơ sở SL')")
+        Dim idPhong = Id("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'SL-LT1', 50)")
+        Dim idLop = Id("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, ID_phong, ID_co_so_dt, Ra_truong) VALUES (N'SL-LOP3', 30, 0, " & idPhong & ", " & idCoSo & ", 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmPhanPhongHocLyThuyet()
+                frm.Show()
+                frm.cmbID_co_so_.SelectedValue = idCoSo
+                Dim fg = frm.fgLop
+                Assert.Equal({"SL-LOP3"}, Enumerable.Range(1, fg.Rows.Count - 1).Select(Function(i) CStr(fg(i, "Ten_lop"))))
+                DeleteOn(fg, 1, "Ca_hoc")
+                Assert.Equal("SL-LT1", fg(1, "Ten_phong"))
+                DeleteOn(fg, 1, "Ten_phong")
+                Assert.Equal("", fg(1, "Ten_phong"))
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: Đã lưu thành công "}, seen)
+            Assert.True(IsDBNull(Connect.ExecuteScalar("SELECT ID_phong FROM STU_Lop WHERE ID_lop = " & idLop)))
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so = " & idCoSo)
+        End Try
+    End Sub
+
     ' Menu 702: the dialog opens on the stored landscape switch, which Duyệt keeps.
     <Fact>
     Public Sub OptionSettingReport_ReopenedShowsAndKeepsLandscape()

@@ -116,9 +116,11 @@ Namespace ESS.Bussines
             Return sql.Replace("l.Ca_hoc,", "CASE l.Ca_hoc WHEN 0 THEN 'S' WHEN 1 THEN 'C' WHEN 2 THEN 'T' END AS Ca_hoc,")
         End Function
 
-        ' The term's plans with their lecturer and room, for assigning them.
+        ' The term's plans with their lecturer and room, for assigning them; only the columns the lecturer screen names, in its
+        ' order: its grid's Delete clears lecturers at column 11, Ho_ten.
         Public Function PhanBoGiaoVien() As DataTable
-            Return Q(ShiftCode(PlanRows) & "ORDER BY l.Ten_lop, m.Ten_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc))
+            Return Q(ShiftCode(PlanRows) & "ORDER BY l.Ten_lop, m.Ten_mon", P("@hk", mHoc_ky), P("@nh", mNam_hoc)).DefaultView.ToTable(False,
+                "ID_kh_mon", "ID_he", "ID_khoa", "Khoa_hoc", "ID_cb", "ID_bm", "Ten_lop", "Ca_hoc", "Ten_mon", "So_tiet", "Ho_ten", "ID_phong_hoc")
         End Function
 
         Public Sub Update_KeHoachMon_GiaoVien(ID_kh_mon As Integer, ID_cb As String, ID_phong_hoc As Integer)

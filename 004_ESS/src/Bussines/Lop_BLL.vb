@@ -135,10 +135,11 @@ Namespace ESS.Bussines
         End Function
 
         ' Classes with their home room (for the theory-room assignment screen); ID_khoa 0 = all faculties. Ca_hoc is the shift's
-        ' eCA_HOC name (S, C, T), which the screen filters on.
+        ' eCA_HOC name (S, C, T), which the screen filters on. Only the columns the screen names, in its order: its grid's Delete
+        ' clears rooms at column 9, Ten_phong; its campus filter reads ID_co_so.
         Public Function DanhSachLopPhongHoc(ID_khoa As Integer) As DataTable
-            Return Q("SELECT l.ID_lop, l.Ten_lop, l.Khoa_hoc, l.ID_he, h.Ten_he, l.ID_khoa, k.Ten_khoa, l.So_sv, CASE l.Ca_hoc WHEN 0 THEN 'S' WHEN 1 THEN 'C' WHEN 2 THEN 'T' END AS Ca_hoc, ISNULL(l.ID_phong, 0) AS ID_phong, p.So_phong, p.So_phong AS Ten_phong, p.Suc_chua FROM STU_Lop l " &
-                     "LEFT JOIN dmHe h ON h.ID_he = l.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = l.ID_khoa LEFT JOIN dmPhongHoc p ON p.ID_phong = l.ID_phong " &
+            Return Q("SELECT l.ID_lop, l.Khoa_hoc, l.ID_he, l.ID_khoa, ISNULL(l.ID_phong, 0) AS ID_phong, l.Ten_lop, l.So_sv, CASE l.Ca_hoc WHEN 0 THEN 'S' WHEN 1 THEN 'C' WHEN 2 THEN 'T' END AS Ca_hoc, p.So_phong AS Ten_phong, l.ID_co_so_dt AS ID_co_so FROM STU_Lop l " &
+                     "LEFT JOIN dmPhongHoc p ON p.ID_phong = l.ID_phong " &
                      "WHERE ISNULL(l.Ra_truong,0) = 0 AND (@k = 0 OR l.ID_khoa = @k) ORDER BY l.Ten_lop", P("@k", ID_khoa))
         End Function
 
