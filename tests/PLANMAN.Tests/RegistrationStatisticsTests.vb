@@ -2,7 +2,7 @@ Imports Xunit
 Imports ESSConnect
 Imports PLANMAN
 
-' Jobs whose library result had to match what the calling screen reads: registration statistics (501, 503, 508),
+' Jobs whose library result had to match what the calling screen reads: registration statistics (501, 502, 503, 508),
 ' the weekly teaching list's export (218), the credit-count rules (318) and credit-class scheduling (202).
 <Collection("Program")>
 Public Class RegistrationStatisticsTests
@@ -64,6 +64,58 @@ Public Class RegistrationStatisticsTests
                                       Assert.Contains("Hệ thống kê", m.Texts)
                                   End Using
                               End Using
+                          End Sub)
+    End Sub
+
+    ' The not-registered, registered and BLTH lists fill every column they show: TT numbers the rows, BLTH shows the birth date.
+    <Fact>
+    Public Sub ThongKeDangKy_StudentLists_FillEveryColumnTheyShow()
+        WithRegistrations(Sub(ids)
+                              Connect.Execute("UPDATE STU_HoSoSinhVien SET Ngay_sinh = '2003-05-04' WHERE ID_sv IN (N'TK1', N'TK2')")
+                              Using frm As New lorlaVia_ThongKeDangKy(), answer As New Dialogs()
+                                  frm.Show()
+                                  frm.cmbHoc_ky.SelectedValue = 1
+                                  frm.cmbNam_hoc.SelectedValue = NamHoc
+                                  frm.luDot.EditValue = ids(0)
+                                  PickLevel(frm.trvLop.trvLop, ids(6))
+                                  frm.txtSo_hoc_trinh.Text = "0"
+                                  Dim v = frm.grvDanhSach
+                                  For Each list In {frm.mnuSinhvienChuaDangky, frm.mnuSinhvienDangKy, frm.cmdThongKeDanhSach_BLTH}
+                                      list.PerformClick()
+                                      Assert.Equal(1, v.DataRowCount)
+                                      Assert.Equal(1, CInt(v.GetRowCellValue(0, "STT")))
+                                      Assert.All(v.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)(), Sub(c) Assert.False(v.GetRowCellValue(0, c) Is Nothing OrElse IsDBNull(v.GetRowCellValue(0, c)), list.Text & ": " & c.Caption))
+                                  Next
+                                  Assert.Empty(answer.Seen)
+                              End Using
+                          End Sub)
+    End Sub
+
+    ' ---- 502 lorlaVia_ThongKeDangKyTinChi_ ----
+
+    ' The print of the cancelled classes shows each class's registered students under "Số SV đăng ký", as the grid does.
+    <Fact>
+    Public Sub ThongKeDangKyTinChi_PrintOfTheCancelledClasses_ShowsTheRegisteredCount()
+        WithRegistrations(Sub(ids)
+                              Connect.Execute("UPDATE PLAN_LopTinChi_TC SET Huy_lop = 1, So_sv_min = 5, So_sv_max = 40, Ly_do = N'Ít SV' WHERE ID_lop_tc = " & ids(3))
+                              Connect.Execute("INSERT INTO PLAN_PhamViDangKyLop_TC (ID_lop_tc, ID_lop) VALUES (" & ids(3) & ", " & ids(4) & ")")
+                              Try
+                                  Using frm As New lorlaVia_ThongKeDangKyTinChi_()
+                                      frm.Show()
+                                      frm.cmbHoc_ky.SelectedValue = 1
+                                      frm.cmbNam_hoc.SelectedValue = NamHoc
+                                      PickLevel(frm.trvLop.trvLop, ids(6))
+                                      frm.optLopHuy.Checked = True
+                                      frm.cmdThongKe.PerformClick()
+                                      Using m As New TimetableGridTests.Modals()
+                                          frm.cmdPrint.PerformClick()
+                                          Dim i = m.Texts.IndexOf("TK-HP1")
+                                          Assert.Equal({"TK-HP1", "Môn thống kê", "3", "5", "40", "1", "Ít SV"}, m.Texts.Skip(i).Take(7))
+                                      End Using
+                                  End Using
+                              Finally
+                                  Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & ids(3))
+                              End Try
                           End Sub)
     End Sub
 

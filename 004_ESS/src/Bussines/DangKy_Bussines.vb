@@ -197,11 +197,13 @@ Namespace ESS.Bussines
                      " ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
 
-        ' Classes of the term with registered counts; locLopHuy = only cancelled classes.
+        ' Classes of the term with registered counts (So_sv_dang_ky, and as Si_so, which the print of cancelled classes reads);
+        ' locLopHuy = only cancelled classes.
         Public Function HienThi_ESSLopSVDangKyTinChi(locLopHuy As Boolean, Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@hk", N(Hoc_ky)), P("@nh", If(Nam_hoc, "")), P("@huy", locLopHuy)}
             Dim sql As String = "SELECT CAST(0 AS BIT) AS Chon, l.ID_lop_tc, l.Ten_lop_hp, l.Ten_lop_hp AS Ten_lop, m.Ky_dang_ky, l.STT_lop, l.ID_mon_tc, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, l.So_sv_min, l.So_sv_max, l.Huy_lop, l.Ly_do, " &
-                "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky FROM PLAN_LopTinChi_TC l " &
+                "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS So_sv_dang_ky, " &
+                "(SELECT COUNT(*) FROM STU_DanhSachLopTinChi d WHERE d.ID_lop_tc = l.ID_lop_tc AND " & Registered & ") AS Si_so FROM PLAN_LopTinChi_TC l " &
                 "JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                 "WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND (@huy = 0 OR l.Huy_lop = 1)"
             If ID_he > 0 OrElse ID_khoa > 0 OrElse Khoa_hoc > 0 OrElse ID_chuyen_nganh > 0 OrElse (If(ID_lops, "").Trim <> "" AndAlso ID_lops.Trim <> "0") Then
@@ -287,7 +289,7 @@ Namespace ESS.Bussines
         Public Function ThongkeSinhvienDaDangky(Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String, Ky_dang_kys As String, So_hoc_trinh As Object) As DataTable
             Dim ps As New List(Of SqlParameter) From {P("@min", N(So_hoc_trinh))}
             Dim w = Scope(ps, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops)
-            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, c.Khoa_hoc, he.Ten_he, k.Ten_khoa, COUNT(DISTINCT m.ID_mon) AS So_mon, SUM(m.So_tin_chi) AS So_tin_chi FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv " &
+            Return Q("SELECT ROW_NUMBER() OVER (ORDER BY c.Ten_lop, hs.Ma_sv) AS STT, hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, c.Khoa_hoc, he.Ten_he, k.Ten_khoa, COUNT(DISTINCT m.ID_mon) AS So_mon, SUM(m.So_tin_chi) AS So_tin_chi FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv " &
                      "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN dmHe he ON he.ID_he = c.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = c.ID_khoa JOIN STU_DanhSachLopTinChi d ON d.ID_sv = ds.ID_sv JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
                      "WHERE " & w & " AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ") GROUP BY hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, c.Khoa_hoc, he.Ten_he, k.Ten_khoa HAVING SUM(m.So_tin_chi) >= @min ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
@@ -296,7 +298,7 @@ Namespace ESS.Bussines
         Public Function ThongkeSinhvienDaDangky_BLTH(Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String, Ky_dang_kys As String, So_hoc_trinh As Object) As DataTable
             Dim ps As New List(Of SqlParameter)
             Dim w = Scope(ps, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops)
-            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, c.Ten_lop, c.Khoa_hoc, he.Ten_he, k.Ten_khoa, dm.Ky_hieu, dm.Ten_mon, l.Ten_lop_hp, l.isThuc_hanh, m.So_tin_chi FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv " &
+            Return Q("SELECT ROW_NUMBER() OVER (ORDER BY c.Ten_lop, hs.Ma_sv, dm.Ten_mon) AS STT, hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, c.Khoa_hoc, he.Ten_he, k.Ten_khoa, dm.Ky_hieu, dm.Ten_mon, l.Ten_lop_hp, l.isThuc_hanh, m.So_tin_chi FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv " &
                      "JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN dmHe he ON he.ID_he = c.ID_he LEFT JOIN dmKhoa k ON k.ID_khoa = c.ID_khoa JOIN STU_DanhSachLopTinChi d ON d.ID_sv = ds.ID_sv JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
                      "JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon WHERE " & w & " AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ") ORDER BY c.Ten_lop, hs.Ma_sv, dm.Ten_mon", ps.ToArray)
         End Function
@@ -305,7 +307,7 @@ Namespace ESS.Bussines
         Public Function ThongkeSinhvienChuaDangky(Hoc_ky As Object, Nam_hoc As String, ID_he As Integer, ID_khoa As Integer, Khoa_hoc As Integer, ID_chuyen_nganh As Integer, ID_lops As String, Ky_dang_kys As String) As DataTable
             Dim ps As New List(Of SqlParameter)
             Dim w = Scope(ps, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_lops)
-            Return Q("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, k.Ten_khoa FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN dmKhoa k ON k.ID_khoa = c.ID_khoa " &
+            Return Q("SELECT ROW_NUMBER() OVER (ORDER BY c.Ten_lop, hs.Ma_sv) AS STT, hs.ID_sv, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, c.Ten_lop, k.Ten_khoa FROM STU_DanhSach ds JOIN STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop LEFT JOIN dmKhoa k ON k.ID_khoa = c.ID_khoa " &
                      "WHERE " & w & " AND NOT EXISTS (SELECT 1 FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc " &
                      "WHERE d.ID_sv = ds.ID_sv AND " & Registered & " AND m.Ky_dang_ky IN (" & Kys(ps, Ky_dang_kys) & ")) ORDER BY c.Ten_lop, hs.Ma_sv", ps.ToArray)
         End Function
