@@ -1,6 +1,7 @@
 ''' <summary>
-''' Shows a named report of a DataTable or DataView in the preview window. The titles are the strings given, or
-''' else the table's Tieu_de1, Tieu_de2 and Tieu_de3 columns; the other columns are the report's columns.
+''' Shows a named report of a DataTable or DataView in the preview window. The titles are the table's ministry and school
+''' (Tieu_de_ten_bo, Tieu_de_ten_truong), the strings given and the table's other title columns (Tieu_de, Tieu_de1...);
+''' the other columns are the report's columns.
 ''' </summary>
 Public Class frmReportView
     Public Overloads Function ShowDialog(ByVal reportName As String, ByVal data As Object,
@@ -17,15 +18,16 @@ Public Class frmReportView
     Public Shared Function CreateReport(ByVal reportName As String, ByVal dt As DataTable, ByVal titles As String()) As rptExcel
         Dim data As DataTable = dt.Copy()
         Dim tableTitles As New List(Of String)
-        For Each name As String In {"Tieu_de1", "Tieu_de2", "Tieu_de3"}
+        ' The ministry and school first, then the titles given, then the table's own title columns.
+        For Each name As String In {"Tieu_de_ten_bo", "Tieu_de_ten_truong", "Tieu_de", "Title", "Huy_rut_HP", "Tieu_de1", "Tieu_de2", "Tieu_de3"}
             If data.Columns.Contains(name) Then
                 If data.Rows.Count > 0 Then tableTitles.Add(data.Rows(0)(name).ToString())
                 data.Columns.Remove(name)
             End If
+            If name = "Tieu_de_ten_truong" Then tableTitles.AddRange(titles)
         Next
-        Dim given As String() = titles.Where(Function(t) Not String.IsNullOrEmpty(t)).ToArray()
         Dim report As New rptExcel(data, data.Columns.Cast(Of DataColumn).Select(Function(c) c.Caption).ToList(),
-                                   Printing.PaperKind.A4, data.Columns.Count > 8, True, If(given.Length > 0, given, tableTitles.ToArray()))
+                                   Printing.PaperKind.A4, data.Columns.Count > 8, True, tableTitles.ToArray())
         report.DisplayName = reportName
         Return report
     End Function

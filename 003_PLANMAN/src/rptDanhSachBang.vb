@@ -8,7 +8,7 @@ Imports DevExpress.Utils
 ''' </summary>
 Public Class rptDanhSachBang
     Inherits XtraReport
-    Private ReadOnly header As New ReportHeaderBand With {.HeightF = 0}
+    Private ReadOnly header As New GroupHeaderBand With {.HeightF = 0}
     Private ReadOnly detail As New DetailBand With {.HeightF = 22}
     Private ReadOnly footer As New ReportFooterBand With {.HeightF = 0}
     Protected Const Usable As Single = 747
@@ -23,7 +23,8 @@ Public Class rptDanhSachBang
     ''' <summary>
     ''' Lays the table out again (a shared sub-report is refilled for every row of its main report). A field is
     ''' "Column|Caption|Weight"; "#" numbers the rows; columns the table lacks are left out; no field left
-    ''' shows every column.
+    ''' shows every column. A column gets the room its caption's words and its values need on one line where the page
+    ''' allows it, the others share the rest by weight; dates print as dates.
     ''' </summary>
     Protected Sub ShowTable(dt As DataTable, title As String, ParamArray fields() As String)
         DataSource = dt
@@ -41,8 +42,11 @@ Public Class rptDanhSachBang
         End If
         Dim headRow As New XRTableRow()
         Dim valueRow As New XRTableRow()
+        Dim formats = cols.Select(Function(p) If(p(0) <> "#" AndAlso dt.Columns(p(0)).DataType Is GetType(Date), "{0:dd/MM/yyyy}", "{0}")).ToArray()
+        Dim widths = Share(cols.Select(Function(p, i) RoomOf(dt, p(0), If(p(0) = "#", "STT", If(p.Length > 1, p(1), p(0))), formats(i))).ToArray(),
+                           cols.Select(Function(p) If(p.Length > 2, Val(p(2)), 1)).ToArray())
         For Each p In cols
-            Dim weight = If(p.Length > 2, Val(p(2)), 1)
+            Dim weight = widths(headRow.Cells.Count)
             headRow.Cells.Add(New XRTableCell With {.Text = If(p(0) = "#", "STT", If(p.Length > 1, p(1), p(0))), .Weight = weight,
                                                     .Font = New Font("Times New Roman", 10, FontStyle.Bold), .TextAlignment = TextAlignment.MiddleCenter})
             Dim cell As New XRTableCell With {.Weight = weight, .TextAlignment = TextAlignment.MiddleLeft, .Padding = New PaddingInfo(3, 3, 0, 0, 100)}
@@ -51,7 +55,7 @@ Public Class rptDanhSachBang
                 cell.Summary = New XRSummary With {.Running = SummaryRunning.Report, .Func = SummaryFunc.RecordNumber}
                 cell.ExpressionBindings.Add(New ExpressionBinding("BeforePrint", "Text", "sumRecordNumber()"))
             Else
-                cell.DataBindings.Add("Text", Nothing, p(0))
+                cell.DataBindings.Add("Text", Nothing, p(0), formats(headRow.Cells.Count - 1))
             End If
             valueRow.Cells.Add(cell)
         Next
@@ -62,6 +66,35 @@ Public Class rptDanhSachBang
         Dim valueTable As New XRTable With {.LocationFloat = New PointFloat(0, 0), .SizeF = New SizeF(Usable, 22), .Borders = BorderSide.Left Or BorderSide.Right Or BorderSide.Bottom}
         valueTable.Rows.Add(valueRow)
         detail.Controls.Add(valueTable)
+    End Sub
+
+    ''' <summary>The room (report units) that a column needs to show its caption's words and each of its values on one line.</summary>
+    Private Function RoomOf(dt As DataTable, column As String, caption As String, format As String) As Double
+        Dim values = If(column = "#", {CStr(dt?.Rows.Count)}, dt.Rows.Cast(Of DataRow).Select(Function(r) String.Format(format, r(column))).ToArray())
+        Using bmp As New Bitmap(1, 1), g = Graphics.FromImage(bmp), bold As New Font(Font, FontStyle.Bold)
+            Return Math.Max(caption.Split(" "c).Max(Function(t) g.MeasureString(t, bold).Width), values.Select(Function(t) g.MeasureString(t, Font).Width).DefaultIfEmpty().Max()) * 100 / g.DpiX + 8
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' The columns' widths: each column whose room fits at the rate that the page leaves for the weights gets its room, the
+    ''' others share the rest by weight (their text wraps).
+    ''' </summary>
+    Private Shared Function Share(rooms As Double(), weights As Double()) As Double()
+        Dim rate = Usable / weights.Sum()
+        For pass = 1 To rooms.Length
+            Dim fit = rooms.Select(Function(x, i) x <= weights(i) * rate).ToArray()
+            Dim rest = weights.Where(Function(w, i) Not fit(i)).Sum()
+            If rest = 0 Then Return rooms
+            rate = (Usable - rooms.Where(Function(x, i) fit(i)).Sum()) / rest
+        Next
+        Return rooms.Select(Function(x, i) Math.Min(x, weights(i) * rate)).ToArray()
+    End Function
+
+    ''' <summary>Starts a new sheet under the title and the header row at each value of the column (a title line "[Column]" shows it).</summary>
+    Protected Sub ShowSheets(column As String)
+        header.GroupFields.Add(New GroupField(column))
+        header.PageBreak = PageBreak.BeforeBandExceptFirstEntry
     End Sub
 
     ''' <summary>Text under the list, right half (place and date, signers); empty lines are left out.</summary>
@@ -79,9 +112,9 @@ Public Class rptDanhSachBang
                                     "Ngay_sinh|Ngày sinh|1.2", "Ten_lop|Lớp|1.3"}.Concat(more).Concat({"Ghi_chu_thi|Ghi chú|1.5"}).ToArray())
     End Sub
 
-    ''' <summary>The title lines that these tables carry in their first row (Tieu_de1, Ten_mon, Tieu_de2...).</summary>
+    ''' <summary>The title lines that these tables carry in their first row (the ministry and school, Tieu_de1, Ten_mon, the room, Tieu_de2...).</summary>
     Protected Shared Function TitleOf(dt As DataTable) As String
-        Return String.Join(vbCrLf, {"Tieu_de1", "Ten_mon", "Tieu_de2", "Tieu_de3", "Tieu_de4"}.Select(Function(c) FirstValue(dt, c)).Where(Function(t) t <> ""))
+        Return String.Join(vbCrLf, {"Tieu_de_ten_bo", "Tieu_de_ten_truong", "Tieu_de1", "Ten_mon", "Tieu_de_phong_thi", "Tieu_de2", "Tieu_de3", "Tieu_de4"}.Select(Function(c) FirstValue(dt, c)).Where(Function(t) t <> ""))
     End Function
 
     ''' <summary>The first row's value of a column, or "" (titles travel in the rows of these tables).</summary>

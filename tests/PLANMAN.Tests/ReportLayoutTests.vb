@@ -44,6 +44,40 @@ Public Class ReportLayoutTests
         Assert.True(b.Rect.Height > r.Detail.HeightF + 1, "the note's row is " & b.Rect.Height & " high")
     End Sub
 
+    ' The reports built in code head their pages with the ministry, the school and the title columns that their callers add
+    ' (none of them a table column), and print each date as a date and each value whole on one line.
+    <Fact>
+    Public Sub ReportsBuiltInCode_HeadTheirPagesWithTheSchoolAndTitles_AndKeepDatesOnOneLine()
+        Dim dt As New DataTable()
+        For Each c In {"Ma_sv", "Ho_dem", "Ten", "Ten_lop", "Ghi_chu_thi", "So_phong", "Ca_thi"}
+            dt.Columns.Add(c)
+        Next
+        dt.Columns.Add("Ngay_sinh", GetType(Date))
+        dt.Columns.Add("Ngay_thi", GetType(Date))
+        dt.Rows.Add("SV2026001", "Nguyễn Thị Thanh", "Hương", "CNTT-K20A", "Nợ học phí", "A101", "Ca sáng", #2/1/2005#, #12/15/2026 3:36:29 PM#)
+        For Each t In {"Tieu_de_ten_bo|BỘ GIÁO DỤC VÀ ĐÀO TẠO", "Tieu_de_Ten_truong|TRƯỜNG THỬ", "Tieu_de1|KẾT QUẢ THI", "Tieu_de_phong_thi|Phòng thi: A101, Giờ thi: 7 giờ 00"}
+            AddTieuDe(dt, t.Split("|"c)(0), t.Split("|"c)(1))
+        Next
+        Dim keys As New DataTable()
+        keys.Columns.Add("Key")
+        keys.Rows.Add("1")
+        Dim rooms As New Dictionary(Of String, DataTable) From {{"1", dt}}
+        Dim reports As DevExpress.XtraReports.UI.XtraReport() = {frmReportView.CreateReport("DSSV ChuaDangKy", dt, {"", "", ""}), New rptKetQuaThiLan2_MainReport(keys, rooms),
+                                                              New rptVELVORIA_DanhSachSinhVienDuThiKetThucHocPhan_MainReport(keys, rooms)}
+        For Each r In reports
+            r.CreateDocument()
+            Dim bricks = r.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Where(Function(b) b.Text <> "").OrderBy(Function(b) b.Rect.Top).ToList()
+            Dim heading = String.Join(vbLf, bricks.TakeWhile(Function(b) b.Text <> "STT" AndAlso b.Text <> "Ma_sv").Select(Function(b) b.Text)).Replace(vbCrLf, vbLf)
+            Assert.StartsWith("BỘ GIÁO DỤC VÀ ĐÀO TẠO" & vbLf & "TRƯỜNG THỬ" & vbLf & "KẾT QUẢ THI", heading)
+            Assert.Single(bricks, Function(b) b.Text.Contains("TRƯỜNG THỬ"))
+            If TypeOf r Is rptExcel Then Continue For
+            Assert.Contains("Phòng thi: A101, Giờ thi: 7 giờ 00", heading)
+            For Each v In {"01/02/2005", "SV2026001"}.Concat(If(TypeOf r Is rptKetQuaThiLan2_MainReport, {"15/12/2026", "Ca sáng"}, {}))
+                Assert.True(bricks.Single(Function(b) b.Text = v).Rect.Height < 23, v & " wraps")
+            Next
+        Next
+    End Sub
+
     Private Shared Sub CheckAll()
         Dim t = Function() New DataTable()
         Dim d = Function() New Dictionary(Of String, DataTable)()
