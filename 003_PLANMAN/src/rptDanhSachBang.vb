@@ -68,27 +68,34 @@ Public Class rptDanhSachBang
         detail.Controls.Add(valueTable)
     End Sub
 
-    ''' <summary>The room (report units) that a column needs to show its caption's words and each of its values on one line.</summary>
-    Private Function RoomOf(dt As DataTable, column As String, caption As String, format As String) As Double
+    ''' <summary>The room (report units) that a column needs for its widest value on one line, and for its widest word (and caption word).</summary>
+    Private Function RoomOf(dt As DataTable, column As String, caption As String, format As String) As Double()
         Dim values = If(column = "#", {CStr(dt?.Rows.Count)}, dt.Rows.Cast(Of DataRow).Select(Function(r) String.Format(format, r(column))).ToArray())
         Using bmp As New Bitmap(1, 1), g = Graphics.FromImage(bmp), bold As New Font(Font, FontStyle.Bold)
-            Return Math.Max(caption.Split(" "c).Max(Function(t) g.MeasureString(t, bold).Width), values.Select(Function(t) g.MeasureString(t, Font).Width).DefaultIfEmpty().Max()) * 100 / g.DpiX + 8
+            Dim head = caption.Split(" "c).Max(Function(t) g.MeasureString(t, bold).Width)
+            Return {Math.Max(head, values.Select(Function(t) g.MeasureString(t, Font).Width).DefaultIfEmpty().Max()),
+                    Math.Max(head, values.SelectMany(Function(t) t.Split(" "c)).Select(Function(t) g.MeasureString(t, Font).Width).DefaultIfEmpty().Max())}.Select(Function(x) x * 100.0 / g.DpiX + 8).ToArray()
         End Using
     End Function
 
     ''' <summary>
-    ''' The columns' widths: each column whose room fits at the rate that the page leaves for the weights gets its room, the
-    ''' others share the rest by weight (their text wraps).
+    ''' The columns' widths: each its widest word; then, as far as the page allows, the columns that need the least more get
+    ''' their widest value whole; what is left goes by weight to the columns that wrap (to all when none does).
     ''' </summary>
-    Private Shared Function Share(rooms As Double(), weights As Double()) As Double()
-        Dim rate = Usable / weights.Sum()
-        For pass = 1 To rooms.Length
-            Dim fit = rooms.Select(Function(x, i) x <= weights(i) * rate).ToArray()
-            Dim rest = weights.Where(Function(w, i) Not fit(i)).Sum()
-            If rest = 0 Then Return rooms
-            rate = (Usable - rooms.Where(Function(x, i) fit(i)).Sum()) / rest
+    Private Shared Function Share(rooms As Double()(), weights As Double()) As Double()
+        Dim widths = rooms.Select(Function(r) r(1)).ToArray()
+        Dim spare = Usable - widths.Sum()
+        For Each i In Enumerable.Range(0, rooms.Length).OrderBy(Function(k) rooms(k)(0) - rooms(k)(1))
+            If rooms(i)(0) - rooms(i)(1) > spare Then Exit For
+            spare -= rooms(i)(0) - rooms(i)(1)
+            widths(i) = rooms(i)(0)
         Next
-        Return rooms.Select(Function(x, i) Math.Min(x, weights(i) * rate)).ToArray()
+        Dim open = Enumerable.Range(0, rooms.Length).Where(Function(i) widths(i) < rooms(i)(0)).ToList()
+        If open.Count = 0 Then open = Enumerable.Range(0, rooms.Length).ToList()
+        For Each i In open
+            widths(i) += Math.Max(0, spare) * weights(i) / open.Sum(Function(k) weights(k))
+        Next
+        Return widths
     End Function
 
     ''' <summary>Starts a new sheet under the title and the header row at each value of the column (a title line "[Column]" shows it).</summary>
