@@ -29,16 +29,22 @@ Public Class RegistrationStatisticsTests
 
     ' ---- 501 lorlaVia_ThongKeDangKy ----
 
+    ' The screen on the test's term, period and level.
+    Private Shared Function OpenThongKeDangKy(ids As Integer()) As lorlaVia_ThongKeDangKy
+        Dim frm As New lorlaVia_ThongKeDangKy()
+        frm.Show()
+        frm.cmbHoc_ky.SelectedValue = 1
+        frm.cmbNam_hoc.SelectedValue = NamHoc
+        frm.luDot.EditValue = ids(0)
+        PickLevel(frm.trvLop.trvLop, ids(6))
+        Return frm
+    End Function
+
     <Fact>
     Public Sub ThongKeDangKy_BySubject_ShowsTheCapacityAndTheRegisteredCount()
         WithRegistrations(Sub(ids)
                               Connect.Execute("UPDATE PLAN_LopTinChi_TC SET So_sv_max = 40 WHERE ID_lop_tc = " & ids(3))
-                              Using frm As New lorlaVia_ThongKeDangKy(), answer As New Dialogs()
-                                  frm.Show()
-                                  frm.cmbHoc_ky.SelectedValue = 1
-                                  frm.cmbNam_hoc.SelectedValue = NamHoc
-                                  frm.luDot.EditValue = ids(0)
-                                  PickLevel(frm.trvLop.trvLop, ids(6))
+                              Using answer As New Dialogs(), frm = OpenThongKeDangKy(ids)
                                   frm.mnuDangkyHocphan.PerformClick()
                                   Dim v = frm.grvDanhSach
                                   Assert.Equal(1, v.DataRowCount)
@@ -51,12 +57,7 @@ Public Class RegistrationStatisticsTests
     <Fact>
     Public Sub ThongKeDangKy_BaoLuuThoiHoc_PrintsTheListedStudents()
         WithRegistrations(Sub(ids)
-                              Using frm As New lorlaVia_ThongKeDangKy()
-                                  frm.Show()
-                                  frm.cmbHoc_ky.SelectedValue = 1
-                                  frm.cmbNam_hoc.SelectedValue = NamHoc
-                                  frm.luDot.EditValue = ids(0)
-                                  PickLevel(frm.trvLop.trvLop, ids(6))
+                              Using frm = OpenThongKeDangKy(ids)
                                   frm.cmdThongKeDanhSach_BLTH.PerformClick()
                                   Using m As New TimetableGridTests.Modals()
                                       frm.cmddsDaDangKyBLTH.PerformClick()
@@ -72,12 +73,7 @@ Public Class RegistrationStatisticsTests
     Public Sub ThongKeDangKy_StudentLists_FillEveryColumnTheyShow()
         WithRegistrations(Sub(ids)
                               Connect.Execute("UPDATE STU_HoSoSinhVien SET Ngay_sinh = '2003-05-04' WHERE ID_sv IN (N'TK1', N'TK2')")
-                              Using frm As New lorlaVia_ThongKeDangKy(), answer As New Dialogs()
-                                  frm.Show()
-                                  frm.cmbHoc_ky.SelectedValue = 1
-                                  frm.cmbNam_hoc.SelectedValue = NamHoc
-                                  frm.luDot.EditValue = ids(0)
-                                  PickLevel(frm.trvLop.trvLop, ids(6))
+                              Using answer As New Dialogs(), frm = OpenThongKeDangKy(ids)
                                   frm.txtSo_hoc_trinh.Text = "0"
                                   Dim v = frm.grvDanhSach
                                   For Each list In {frm.mnuSinhvienChuaDangky, frm.mnuSinhvienDangKy, frm.cmdThongKeDanhSach_BLTH}
