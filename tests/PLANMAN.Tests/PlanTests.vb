@@ -184,14 +184,15 @@ Public Class PlanTests
         End Try
     End Sub
 
-    ' A digit typed over the selected week cells of a subject places that many periods in each of those weeks, kept on Save.
+    ' "Xếp theo tổng tiết": a digit typed over the selected week cells of a subject with practice periods places that many
+    ' periods in each of those weeks (theory, none of its practice), kept on Save; its periods left fall by them after Tải lại.
     <Fact>
     Public Sub KeHoachMonChiTiet_PlacesTypedPeriodsInTheSelectedWeeks_AndSavesThem()
         Const namHoc As String = "2038-2039"
         Dim plan = NewTermPlan(namHoc)
         Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'XT-LOP1', 38, 0)")
         Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'XT-M1', N'Môn xếp tay')")
-        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 0)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 15)")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
@@ -199,6 +200,7 @@ Public Class PlanTests
                   answer = OnModal(seen, Sub(d)
                                              If TypeOf d Is frmKeHoachMonChiTietXepTiet Then CType(d, frmKeHoachMonChiTietXepTiet).cmdSave.PerformClick()
                                          End Sub)
+                frm.tsTuyChinhTongTiet.IsOn = True
                 Dim view = frm.grvDanhSach
                 Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = idKhMon)
                 view.ClearSelection()
@@ -209,10 +211,14 @@ Public Class PlanTests
                 GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach.Controls.OfType(Of DataGridView)().First(), {New KeyPressEventArgs("4"c)})
                 frm.barLuu.PerformClick()
                 Assert.Equal("4", view.GetRowCellValue(h, "T." & plan(2)).ToString)
+                frm.btnTaiLaiDuLieu.PerformClick()
+                h = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = idKhMon)
+                Assert.Equal("37", view.GetRowCellDisplayText(h, "Tong_tiet_con_lai"))
             End Using
             Assert.Equal(3, seen.Count)
-            Assert.Equal({"4", "4"}, Connect.SelectTable("SELECT So_tiet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " ORDER BY ID_kh_tuan").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+            Assert.Equal({"4 4 0", "4 4 0"}, Connect.SelectTable("SELECT So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " ORDER BY ID_kh_tuan").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
         Finally
+            Connect.Execute("UPDATE dmThamSoHeThong SET Gia_tri = N'0' WHERE ID_tham_so = N'isXepKeHoachMonTheoTongTiet'")
             Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
             Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)

@@ -109,7 +109,7 @@ Namespace ESS.Bussines
             mKeHoachMon(ID) = khMon
         End Sub
 
-        ' Subject plans picked for spreading, with the periods to place per week type (So_tiet_ly_thuyet, So_tiet_thuc_hanh).
+        ' Subject plans picked for spreading: periods to place a week (So_tiet_ly_thuyet, So_tiet_thuc_hanh; 0 till a caller or the dialog sets them) and in all (Tong_*).
         Public Function ThongTinKeHoachMon(ID_lop As Integer, ID_kh_mons As IEnumerable) As DataTable
             Dim ps As New List(Of SqlParameter)
             Dim ids As String = String.Join(",", ID_kh_mons.Cast(Of Object).Select(Function(o) o.ToString))
@@ -121,7 +121,7 @@ Namespace ESS.Bussines
             dt.Columns.Add("Tong_so_thuc_hanh", GetType(Integer))
             dt.Columns.Add("Tong_so", GetType(Integer))
             For Each r As DataRow In dt.Rows
-                r("So_tiet_ly_thuyet") = N(r("Ly_thuyet")) : r("So_tiet_thuc_hanh") = N(r("Thuc_hanh"))
+                r("So_tiet_ly_thuyet") = 0 : r("So_tiet_thuc_hanh") = 0
                 r("Tong_tiet") = N(r("Ly_thuyet")) + N(r("Thuc_hanh"))
                 r("Tong_so_ly_thuyet") = N(r("Ly_thuyet")) : r("Tong_so_thuc_hanh") = N(r("Thuc_hanh")) : r("Tong_so") = r("Tong_tiet")
             Next
@@ -157,26 +157,24 @@ Namespace ESS.Bussines
             Return dt.Rows.Cast(Of DataRow).Select(Function(r) N(r(0))).ToList
         End Function
 
-        ' Spreads each row's So_tiet_ly_thuyet (+ So_tiet_thuc_hanh) evenly over the weeks c1..c2; kept until LuuKeHoach.
+        ' Places each row's periods a week, So_tiet_ly_thuyet (+ So_tiet_thuc_hanh), in every week c1..c2; kept until LuuKeHoach.
         Public Sub XepKeHoachThuCong(dtb As DataTable, c1 As Integer, c2 As Integer)
             Dim weeks = WeeksBetween(c1, c2)
-            If weeks.Count = 0 Then Return
             For Each r As DataRow In dtb.Rows
                 Dim total As Integer = N(r("So_tiet_ly_thuyet")) + If(dtb.Columns.Contains("So_tiet_thuc_hanh"), N(r("So_tiet_thuc_hanh")), 0)
-                Dim per As Integer = total \ weeks.Count, rest As Integer = total Mod weeks.Count
-                For i As Integer = 0 To weeks.Count - 1
-                    mPending(Tuple.Create(N(r("ID_kh_mon")), weeks(i))) = per + If(i < rest, 1, 0)
+                For Each w As Integer In weeks
+                    mPending(Tuple.Create(N(r("ID_kh_mon")), w)) = total
                 Next
             Next
         End Sub
 
-        ' Spreads by a repeating per-week pattern ("2-3": 2, 3, 2, 3 ...) capped at MaxTiet a week, until each row's periods are placed.
+        ' Spreads by a repeating per-week pattern ("2-3": 2, 3, 2, 3 ...) capped at MaxTiet a week, until each row's periods (Tong_tiet) are placed.
         Public Sub XepKeHoachTuDong(dtb As DataTable, Pattern As String, MaxTiet As Integer, c1 As Integer, c2 As Integer)
             Dim weeks = WeeksBetween(c1, c2)
             Dim steps = If(Pattern, "").Split("-"c).Where(Function(x) IsNumeric(x)).Select(Function(x) CInt(x)).ToList
             If weeks.Count = 0 OrElse steps.Count = 0 Then Return
             For Each r As DataRow In dtb.Rows
-                Dim left As Integer = N(r("So_tiet_ly_thuyet")) + If(dtb.Columns.Contains("So_tiet_thuc_hanh"), N(r("So_tiet_thuc_hanh")), 0)
+                Dim left As Integer = N(r("Tong_tiet"))
                 For i As Integer = 0 To weeks.Count - 1
                     Dim v As Integer = Math.Min(Math.Min(steps(i Mod steps.Count), MaxTiet), left)
                     mPending(Tuple.Create(N(r("ID_kh_mon")), weeks(i))) = v
@@ -201,13 +199,12 @@ Namespace ESS.Bussines
             End If
         End Sub
 
-        ' Sets one week cell from a result row (So_tiet_ly_thuyet + So_tiet_thuc_hanh, or Tong_tiet) and stores it, theory and practice apart.
+        ' Sets one week cell from a result row's periods a week (So_tiet_ly_thuyet + So_tiet_thuc_hanh; none clears it) and stores it, theory and practice apart.
         Public Sub XepKeHoachThuCong_New(dtSource As DataTable, rResult As DataRow, ID_kh_tuan As Integer)
             Dim ID_kh_mon As Integer = N(rResult("ID_kh_mon"))
             Dim t As DataTable = rResult.Table
             Dim th As Integer = If(t.Columns.Contains("So_tiet_thuc_hanh"), N(rResult("So_tiet_thuc_hanh")), 0)
             Dim v As Integer = If(t.Columns.Contains("So_tiet_ly_thuyet"), N(rResult("So_tiet_ly_thuyet")), 0) + th
-            If v = 0 AndAlso t.Columns.Contains("Tong_tiet") Then v = N(rResult("Tong_tiet"))
             WriteWeek(ID_kh_mon, ID_kh_tuan, v, th)
             SetCell(dtSource, ID_kh_mon, ID_kh_tuan, If(v > 0, CType(v, Object), DBNull.Value))
         End Sub
