@@ -186,7 +186,17 @@ Namespace DevExpress.XtraPrinting
                             g.DrawString(text, WorldFont(b.Font, dpi), br, New RectangleF(-w / 2, -h / 2, w, h), sf)
                             g.Restore(st)
                         Else
-                            g.DrawString(text, WorldFont(b.Font, dpi), br, inner, sf)
+                            Dim font = WorldFont(b.Font, dpi)
+                            ' GDI+ rounds each glyph to device pixels, so a text's width does not scale with the drawing: one that
+                            ' fits its box in report units (where its row was measured) but would wrap here onto more lines than the
+                            ' box holds is drawn a little smaller, as large as it fits.
+                            If b.WordWrap AndAlso TextHeight(g, text, font, inner.Width, sf) > inner.Height AndAlso TextHeight(Nothing, text, font, inner.Width, sf) <= inner.Height Then
+                                For k = 0.98F To 0.6F Step -0.02F
+                                    font = WorldFont(b.Font, dpi * k)
+                                    If TextHeight(g, text, font, inner.Width, sf) <= inner.Height Then Exit For
+                                Next
+                            End If
+                            g.DrawString(text, font, br, inner, sf)
                         End If
                     End Using
                 End If
@@ -200,6 +210,18 @@ Namespace DevExpress.XtraPrinting
                 End Using
             End If
         End Sub
+
+        Private Shared ReadOnly measureBmp As New Bitmap(1, 1)
+        ''' <summary>The height a text takes at a width on g or, when g is Nothing, in report units as the report builder measures it.</summary>
+        Private Shared Function TextHeight(g As Graphics, text As String, font As Font, width As Single, sf As StringFormat) As Single
+            If g IsNot Nothing Then Return g.MeasureString(text, font, New SizeF(width, 100000), sf).Height
+            SyncLock measureBmp
+                Using mg = Graphics.FromImage(measureBmp)
+                    mg.PageUnit = GraphicsUnit.Pixel
+                    Return mg.MeasureString(text, font, New SizeF(width, 100000), sf).Height
+                End Using
+            End SyncLock
+        End Function
 
         ''' <summary>A page drawn on a white bitmap at the given resolution.</summary>
         Public Shared Function RenderPage(page As Page, number As Integer, total As Integer, resolution As Single) As Bitmap
