@@ -5,7 +5,6 @@ Namespace DevExpress.XtraReports.UI
     Friend Class DocumentBuilder
         Private ReadOnly root As XtraReport
         Public ReadOnly Pages As New List(Of Page)
-        Private Shared ReadOnly measureBmp As New Bitmap(1, 1)
 
         Public Sub New(report As XtraReport)
             root = report
@@ -342,13 +341,9 @@ Namespace DevExpress.XtraReports.UI
             Dim dpi = c.RootDpi
             Dim w = b.Rect.Width - b.Padding.Left - b.Padding.Width
             If w <= 1 Then Return 0
-            SyncLock measureBmp
-                Using g = Graphics.FromImage(measureBmp), sf = PagePainter.MakeFormat(b.Alignment, b.WordWrap)
-                    g.PageUnit = GraphicsUnit.Pixel
-                    Dim sz = g.MeasureString(b.Text, PagePainter.WorldFont(b.Font, dpi), New SizeF(w, 100000), sf)
-                    Return sz.Height + b.Padding.Top + b.Padding.Height + 1
-                End Using
-            End SyncLock
+            Using sf = PagePainter.MakeFormat(b.Alignment, b.WordWrap)
+                Return PagePainter.TextHeight(Nothing, b.Text, PagePainter.WorldFont(b.Font, dpi), w, sf) + b.Padding.Top + b.Padding.Height + 1
+            End Using
         End Function
 
         Private Function ApplyRules(c As XRControl, run As ReportRun) As Object()

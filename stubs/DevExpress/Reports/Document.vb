@@ -213,7 +213,7 @@ Namespace DevExpress.XtraPrinting
 
         Private Shared ReadOnly measureBmp As New Bitmap(1, 1)
         ''' <summary>The height a text takes at a width on g or, when g is Nothing, in report units as the report builder measures it.</summary>
-        Private Shared Function TextHeight(g As Graphics, text As String, font As Font, width As Single, sf As StringFormat) As Single
+        Friend Shared Function TextHeight(g As Graphics, text As String, font As Font, width As Single, sf As StringFormat) As Single
             If g IsNot Nothing Then Return g.MeasureString(text, font, New SizeF(width, 100000), sf).Height
             SyncLock measureBmp
                 Using mg = Graphics.FromImage(measureBmp)
