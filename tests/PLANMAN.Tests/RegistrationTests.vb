@@ -275,6 +275,20 @@ Public Class RegistrationTests
     End Sub
 
     <Fact>
+    Public Sub TheoKeHoach_LoadsAStudentWhoseScopeOpensASubjectOutsideHisCurriculum()
+        Dim k = MakeData()
+        Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 99901")
+        Try
+            Using answer As New Dialogs(), frm = OpenTheoKeHoach(k)
+                Assert.Empty(answer.Seen)
+                Assert.Equal(False, frm.grvDanhSachMon.GetRowCellValue(0, "isMon_dung_tien_do"))
+            End Using
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheoKeHoach_CancelsTheStudentsRegistrationAndFreesItsPlace()
         Dim k = MakeData()
         Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Rut_bot_hoc_phan, Duyet) VALUES (N'DK-SV1', " & k("ltc") & ", 0, 0, 1)")

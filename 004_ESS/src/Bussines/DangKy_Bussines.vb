@@ -46,7 +46,7 @@ Namespace ESS.Bussines
         ' Subjects of the period open to this student's programme (PLAN_PhamViDangKy_TC; 0 in a scope column = any).
         Public Function DanhSachHocPhanDuocDangKy(Ky_dang_ky As Object) As DataTable
             Return Q("SELECT DISTINCT m.ID_mon_tc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi, m.Tu_chon, '' AS Hoc_lai, '' AS Diem_chu, " &
-                "(SELECT MIN(ct.Ky_thu) FROM PLAN_ChuongTrinhDaoTaoChiTiet ct WHERE ct.ID_dt = @dt AND ct.ID_mon = m.ID_mon) AS Ky_thu FROM PLAN_MonTinChi_TC m JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
+                "ISNULL((SELECT MIN(ct.Ky_thu) FROM PLAN_ChuongTrinhDaoTaoChiTiet ct WHERE ct.ID_dt = @dt AND ct.ID_mon = m.ID_mon), 0) AS Ky_thu FROM PLAN_MonTinChi_TC m JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon " &
                 "WHERE m.Ky_dang_ky = @k AND (@he = 0 OR EXISTS (SELECT 1 FROM PLAN_PhamViDangKy_TC p WHERE p.ID_mon_tc = m.ID_mon_tc AND (ISNULL(p.ID_he,0) = 0 OR p.ID_he = @he) " &
                 "AND (ISNULL(p.ID_khoa,0) = 0 OR p.ID_khoa = @khoa) AND (ISNULL(p.ID_nganh,0) = 0 OR p.ID_nganh = @ng) AND (ISNULL(p.ID_chuyen_nganh,0) = 0 OR p.ID_chuyen_nganh = @cn) " &
                 "AND (ISNULL(p.Khoa_hoc,0) = 0 OR p.Khoa_hoc = @kh)) OR EXISTS (SELECT 1 FROM PLAN_LopTinChi_TC l JOIN PLAN_PhamViDangKyLop_TC pl ON pl.ID_lop_tc = l.ID_lop_tc " &
