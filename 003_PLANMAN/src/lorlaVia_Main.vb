@@ -119,7 +119,8 @@ Public Class lorlaVia_Main
         Me.Text = "PLANMAN - Quản lý kế hoạch đào tạo"
         Me.IsMdiContainer = True
         Me.WindowState = FormWindowState.Maximized
-        Me.ClientSize = New Size(1024, 700)
+        Me.StartPosition = FormStartPosition.Manual
+        Me.Bounds = Screen.PrimaryScreen.WorkingArea
         Dim menu As New MenuStrip With {.Name = "mnuMain"}
         For i As Integer = 0 To Entries.GetLength(0) - 1
             Dim area As ToolStripMenuItem = menu.Items.OfType(Of ToolStripMenuItem).FirstOrDefault(Function(m) m.Text = Entries(i, 0))
