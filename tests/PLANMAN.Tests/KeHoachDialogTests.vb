@@ -160,6 +160,52 @@ Public Class KeHoachDialogTests
         End Try
     End Sub
 
+    ' 207: a digit typed over a subject's weeks, Xếp kế hoạch: the grid shows the periods in every week selected, not yet saved, and Còn lại
+    ' counts them; Delete (confirmed) over one of them takes it off.
+    <Fact>
+    Public Sub XuatTKB_TypedPeriodsShowInTheSelectedWeeks_AndInWhatRemains()
+        Const namHoc As String = "2076-2077"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'XTP-LOP1', 76, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'XTP-M1', N'Môn gõ tiết')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, STT_mon) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 15, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), shown As New List(Of String)
+            Using frm As New frmKeHoachMonChiTiet_Xuat_TKB()
+                frm.Show()
+                Dim fg = frm.fg
+                Dim row = Function() Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "ID_kh_mon")) = idKhMon.ToString)
+                Dim cells = Function() String.Join(" ", {"T." & plan(1), "T." & plan(2), "Ly_thuyet_con_lai", "Thuc_hanh_con_lai"}.Select(Function(c) Convert.ToString(fg(row(), c))))
+                Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                           If TypeOf d Is frmKeHoachMonChiTietOpen Then
+                                                               CType(d, frmKeHoachMonChiTietOpen).luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                               CType(d, frmKeHoachMonChiTietOpen).cmdOpen.PerformClick()
+                                                           Else
+                                                               CType(d, frmKeHoachMonChiTietXepTiet).cmdSave.PerformClick()
+                                                           End If
+                                                       End Sub)
+                    frm.cmdOpen.PerformClick()
+                    fg.Select(row(), fg.Cols.IndexOf("T." & plan(1)), row(), fg.Cols.IndexOf("T." & plan(2)))
+                    KeyPress(fg, "3"c)
+                    shown.Add(cells())
+                End Using
+                fg.Select(row(), fg.Cols.IndexOf("T." & plan(1)))
+                Using answer As New Dialogs("Yes")
+                    GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(fg, {New KeyEventArgs(Keys.Delete)})
+                End Using
+                shown.Add(cells())
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal({"3 3 24 15", " 3 27 15"}, shown)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Placing periods by hand on the subject-plan screen (102): the dialog shows the subject's theory, practice and total
     ' periods, the periods a week edited in it are totalled under its grid, and the week cells take theory plus practice, the week keeping each apart.
     <Fact>

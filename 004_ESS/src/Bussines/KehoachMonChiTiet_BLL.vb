@@ -229,6 +229,7 @@ Namespace ESS.Bussines
         End Sub
 
         Public Sub XoaKeHoach(ID_kh_mon As Integer, ID_kh_tuan As Integer)
+            mPending.Remove(Tuple.Create(ID_kh_mon, ID_kh_tuan))
             WriteWeek(ID_kh_mon, ID_kh_tuan, 0)
         End Sub
 
@@ -317,9 +318,12 @@ Namespace ESS.Bussines
             Dim dt As DataTable = Baocao_KehoachMon_Chitiet(ID_khs, Hoc_ky, Nam_hoc, dsID_lops, Tu_tuan, Den_tuan, LichThi, ID_he, Khoa_hoc, False)
             For Each c In {"Ten_bo_mon", "Ten_giang_vien", "Phong_hoc", "Ly_thuyet_con_lai", "Thuc_hanh_con_lai"} : dt.Columns.Add(c, GetType(String)) : Next
             For Each r As DataRow In dt.Rows
-                Dim sums As DataTable = Q("SELECT ISNULL(SUM(ISNULL(So_tiet_ly_thuyet, So_tiet)), 0), ISNULL(SUM(So_tiet_thuc_hanh), 0) FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = @m", P("@m", N(r("ID_kh_mon"))))
+                ' A week placed and not yet saved (LuuKeHoach writes it as theory) counts instead of the stored one.
+                Dim m As Integer = N(r("ID_kh_mon"))
+                Dim kept = Q("SELECT ID_kh_tuan, ISNULL(So_tiet_ly_thuyet, So_tiet) AS LT, So_tiet_thuc_hanh AS TH FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = @m", P("@m", m)).Rows.Cast(Of DataRow).Where(Function(w) Not mPending.ContainsKey(Tuple.Create(m, N(w("ID_kh_tuan"))))).ToList
                 r("Ten_bo_mon") = Str(r("Bo_mon")) : r("Ten_giang_vien") = Str(r("Ho_ten")) : r("Phong_hoc") = Str(r("So_phong"))
-                r("Ly_thuyet_con_lai") = N(r("Ly_thuyet")) - N(sums.Rows(0)(0)) : r("Thuc_hanh_con_lai") = N(r("Thuc_hanh")) - N(sums.Rows(0)(1))
+                r("Ly_thuyet_con_lai") = N(r("Ly_thuyet")) - kept.Sum(Function(w) N(w("LT"))) - mPending.Where(Function(kv) kv.Key.Item1 = m).Sum(Function(kv) kv.Value)
+                r("Thuc_hanh_con_lai") = N(r("Thuc_hanh")) - kept.Sum(Function(w) N(w("TH")))
             Next
             Return dt
         End Function
@@ -362,6 +366,11 @@ Namespace ESS.Bussines
                 If dt.Columns.Contains(col) AndAlso byMon.TryGetValue(N(c("ID_kh_mon")), r) Then
                     r(col) = If(Str(c("Phan_doan")) <> "", Str(c("Phan_doan")), Str(c("So_tiet")))
                 End If
+            Next
+            ' The weeks placed and not yet saved (mPending) show over the stored ones.
+            For Each kv In mPending
+                Dim r As DataRow = Nothing
+                If dt.Columns.Contains("T." & kv.Key.Item2) AndAlso byMon.TryGetValue(kv.Key.Item1, r) Then r("T." & kv.Key.Item2) = If(kv.Value > 0, CObj(kv.Value.ToString), DBNull.Value)
             Next
             If KyHieuLop Then
                 Dim ps2 As New List(Of SqlParameter)
