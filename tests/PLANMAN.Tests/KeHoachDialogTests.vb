@@ -202,6 +202,66 @@ Public Class KeHoachDialogTests
         End Try
     End Sub
 
+    ' The bridging-course plan (104), its plan object given by Chọn môn's Lưu: a key over a week with practice typed in the dialog
+    ' stores that week, so that Tải shows it again with what remains less it; the Delete key removes it.
+    <Fact>
+    Public Sub KeHoachMonChiTietLienThong_StoresThePlacedWeek_AndDeleteRemovesIt()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ LTX')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN LTX')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa LTX')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, ID_khoa, Ra_truong) VALUES (N'LTX-K1', " & idHe & ", 1, " & idCn & ", " & idKhoa & ", 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LTX-M1', N'Môn liên thông xếp')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, STT_mon, So_hoc_trinh) VALUES (" & idLop & ", " & idMon & ", 0, N'', 15, 15, 1, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New lorlaVia_KeHoachMonChiTietLienThong()
+                frm.Show()
+                frm.luLop.ShowPopup()
+                Dim classes = frm.luLop.Properties.View
+                classes.SelectRow(Enumerable.Range(0, classes.RowCount).Single(Function(i) CStr(classes.GetRowCellValue(i, "Ten_lop")) = "LTX-K1"))
+                frm.luLop.ClosePopup()
+                frm.dtpTuNgay.Value = New Date(2030, 3, 4, 9, 30, 0)
+                frm.dtpDenNgay.Value = New Date(2030, 3, 24, 9, 30, 0)
+                frm.btnTai.PerformClick()
+                Dim view = frm.grvDanhSach, grid = frm.grcDanhSach.Controls.OfType(Of DataGridView)().First()
+                Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu")) = "LTX-M1")
+                Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                           If TypeOf d Is frmKeHoachMonChiTietChonMonLop Then CType(d, frmKeHoachMonChiTietChonMonLop).cmdSave.PerformClick()
+                                                           Dim x = TryCast(d, frmKeHoachMonChiTietXepTiet)
+                                                           If x Is Nothing Then Return
+                                                           x.grvDanhSach.SetRowCellValue(0, "So_tiet_thuc_hanh", 2)
+                                                           x.cmdSave.PerformClick()
+                                                       End Sub)
+                    view.FocusedRowHandle = h
+                    frm.btnChonMon.PerformClick()
+                    view.ClearSelection()
+                    view.FocusedColumn = view.Columns("T.2")
+                    view.SelectCell(h, view.Columns("T.2"))
+                    KeyPress(grid, "4"c)
+                End Using
+                frm.btnTai.PerformClick()
+                h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu")) = "LTX-M1")
+                Assert.Equal("4/2,11,13", String.Join(",", {"T.2", "Ly_thuyet_con_lai", "Thuc_hanh_con_lai"}.Select(Function(c) view.GetRowCellValue(h, c))))
+                view.SelectCell(h, view.Columns("T.2"))
+                Using answer As New Dialogs("Yes")
+                    GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+                    Assert.Single(answer.Seen)
+                End Using
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
     ' The subject-plan screen's Open dialog creates the term's plan (its Create button), then opens it: the subject's
     ' periods are spread over the chosen weeks and shown.
     <Fact>

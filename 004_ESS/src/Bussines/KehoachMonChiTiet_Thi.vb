@@ -45,9 +45,15 @@ Namespace ESS.Bussines
             For Each row As DataRow In dtSource.Select("ID_kh_mon = " & N(r("ID_kh_mon")))
                 row(col) = If(th > 0, lt & "/" & th, lt.ToString)
             Next
+            ' Stored as the week's row of ID_kh_tuan 0 from its Monday to the end of its Sunday (replacing the one placed before):
+            ' the screen's Load reads it in that week, and its DELETE of the row dated exactly Monday and Sunday leaves it.
+            Dim w = dtTuan.Select("TT = " & TT), a As Date = CDate(w(0)("Tu_ngay_chuan")).Date, b As Date = CDate(w(0)("Den_ngay_chuan")).Date
+            X("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = @m AND Tu_ngay = @a AND CAST(Den_ngay AS DATE) = @b; INSERT INTO PLAN_KehoachMonChiTiet " &
+              "(ID_kh_mon, ID_kh_tuan, Tu_ngay, Den_ngay, So_tiet, So_tiet_ly_thuyet, So_tiet_thuc_hanh) VALUES (@m, 0, @a, @c, @s, @lt, @th)", P("@m", N(r("ID_kh_mon"))),
+              P("@a", a), P("@b", b), P("@c", b.AddDays(1).AddSeconds(-1)), P("@s", lt + th), P("@lt", lt), P("@th", th))
         End Sub
 
-        ' Clears the cell and removes the stored week of those dates.
+        ' Clears the cell and removes the stored week of those dates (a placed one ends at the end of its Sunday).
         Public Sub XoaKeHoachPhiChinhQuy(dtSource As DataTable, ID_kh_mon As Integer, TT As Integer, dtTuan As DataTable)
             Dim col As String = "T." & TT
             If dtSource.Columns.Contains(col) Then
@@ -57,7 +63,7 @@ Namespace ESS.Bussines
             End If
             Dim w = dtTuan.Select("TT = " & TT)
             If w.Length > 0 AndAlso IsDate(w(0)("Tu_ngay_chuan")) Then
-                X("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = @m AND Tu_ngay = @a AND Den_ngay = @b", P("@m", ID_kh_mon), P("@a", CDate(w(0)("Tu_ngay_chuan"))), P("@b", CDate(w(0)("Den_ngay_chuan"))))
+                X("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = @m AND Tu_ngay = @a AND CAST(Den_ngay AS DATE) = @b", P("@m", ID_kh_mon), P("@a", CDate(w(0)("Tu_ngay_chuan")).Date), P("@b", CDate(w(0)("Den_ngay_chuan")).Date))
             End If
         End Sub
     End Class
