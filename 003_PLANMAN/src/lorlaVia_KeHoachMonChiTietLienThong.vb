@@ -21,7 +21,7 @@ Public Class lorlaVia_KeHoachMonChiTietLienThong
     ''' Assigned only after the subject dialog is confirmed. Scheduling and deleting week hours call
     ''' it, so that dialog must have been confirmed once first.
     ''' </summary>
-    Dim mkhMonCT As ESS.Bussines.KehoachMonChiTiet_BLL
+    Dim mkhMonCT As New ESS.Bussines.KehoachMonChiTiet_BLL
     ''' <summary>
     ''' Stays 0, matching the Hoc_ky = 0 filter in Load.
     ''' </summary>

@@ -248,7 +248,7 @@ Public Class KeHoachDialogTests
         End Try
     End Sub
 
-    ' The bridging-course plan (104), its plan object given by Chọn môn's Lưu: a key over a week with practice typed in the dialog
+    ' The bridging-course plan (104), opened and loaded: a key over a week with practice typed in the dialog
     ' stores that week, so that Tải shows it again with what remains less it; the Delete key removes it.
     <Fact>
     Public Sub KeHoachMonChiTietLienThong_StoresThePlacedWeek_AndDeleteRemovesIt()
@@ -273,14 +273,12 @@ Public Class KeHoachDialogTests
                 Dim view = frm.grvDanhSach, grid = frm.grcDanhSach.Controls.OfType(Of DataGridView)().First()
                 Dim h = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu")) = "LTX-M1")
                 Using answer = PlanTests.OnModal(seen, Sub(d)
-                                                           If TypeOf d Is frmKeHoachMonChiTietChonMonLop Then CType(d, frmKeHoachMonChiTietChonMonLop).cmdSave.PerformClick()
                                                            Dim x = TryCast(d, frmKeHoachMonChiTietXepTiet)
                                                            If x Is Nothing Then Return
                                                            x.grvDanhSach.SetRowCellValue(0, "So_tiet_thuc_hanh", 2)
                                                            x.cmdSave.PerformClick()
                                                        End Sub)
                     view.FocusedRowHandle = h
-                    frm.btnChonMon.PerformClick()
                     view.ClearSelection()
                     view.FocusedColumn = view.Columns("T.2")
                     view.SelectCell(h, view.Columns("T.2"))
@@ -295,7 +293,7 @@ Public Class KeHoachDialogTests
                     Assert.Single(answer.Seen)
                 End Using
             End Using
-            Assert.Equal(3, seen.Count)
+            Assert.Single(seen)
             Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)))
         Finally
             Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
