@@ -99,7 +99,7 @@ Namespace DevExpress.XtraPrinting
             g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
             For Each b In page.Bricks
                 Try
-                    DrawBrick(g, b, page.Dpi, number, total)
+                    DrawBrick(g, b, page.Dpi, scale, number, total)
                 Catch
                 End Try
             Next
@@ -150,7 +150,7 @@ Namespace DevExpress.XtraPrinting
             Return sf
         End Function
 
-        Private Shared Sub DrawBrick(g As Graphics, b As Brick, dpi As Single, number As Integer, total As Integer)
+        Private Shared Sub DrawBrick(g As Graphics, b As Brick, dpi As Single, scale As Single, number As Integer, total As Integer)
             Dim r = b.Rect
             Select Case b.Kind
                 Case BrickKind.Line
@@ -187,15 +187,27 @@ Namespace DevExpress.XtraPrinting
                             g.Restore(st)
                         Else
                             Dim font = WorldFont(b.Font, dpi)
-                            ' GDI+ rounds each glyph to device pixels, so a text's width does not scale with the drawing: one that
-                            ' fits its box in report units (where its row was measured) but would wrap here onto more lines than the
-                            ' box holds is drawn a little smaller, as large as it fits.
-                            If b.WordWrap AndAlso TextHeight(g, text, font, inner.Width, sf) > inner.Height AndAlso TextHeight(Nothing, text, font, inner.Width, sf) <= inner.Height Then
-                                For k = 0.98F To 0.6F Step -0.02F
-                                    font = WorldFont(b.Font, dpi * k)
-                                    If TextHeight(g, text, font, inner.Width, sf) <= inner.Height Then Exit For
-                                Next
+                            Dim lines, drawn As Integer
+                            Dim fits = TextHeight(Nothing, text, font, inner.Width, sf, lines) <= inner.Height
+                            ' A border narrower than a pixel (at a zoom below 1) is drawn a pixel wide, and GDI+ rounds the glyphs of a
+                            ' small text up by a pixel: the text keeps two pixels below a top border, which its first line would run into.
+                            If (b.Borders And BorderSide.Top) <> 0 AndAlso b.BorderWidth * dpi / 96.0F * scale < 0.99F Then
+                                inner.Y += 2 / scale
+                                inner.Height = Math.Max(1, inner.Height - 2 / scale)
                             End If
+                            ' GDI+ rounds each glyph to device pixels, so a text's width does not scale with the drawing: a text
+                            ' is drawn in its lines of report units (where its row was measured), a little smaller where one of them
+                            ' would not fit the width here or, where the text fits its box in report units, it would not fit it here.
+                            If b.WordWrap AndAlso lines > 1 Then text = String.Join(vbLf, ReportLines(text, font, inner.Width))
+                            For k = 0.98F To 0.6F Step -0.02F
+                                Dim height = TextHeight(g, text, font, inner.Width, sf, drawn)
+                                If drawn <= lines AndAlso (height <= inner.Height OrElse Not fits) Then Exit For
+                                font = WorldFont(b.Font, dpi * k)
+                            Next
+                            ' A text that fits its box is not clipped to it: GDI+ draws the top of a first line above the box where it
+                            ' rounds the glyphs up at a small zoom or takes a stacked accent from a fallback font.
+                            Dim size = g.MeasureString(text, font, New SizeF(inner.Width, 100000), sf)
+                            If size.Width <= inner.Width AndAlso size.Height <= inner.Height Then sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.NoClip
                             g.DrawString(text, font, br, inner, sf)
                         End If
                     End Using
@@ -212,15 +224,36 @@ Namespace DevExpress.XtraPrinting
         End Sub
 
         Private Shared ReadOnly measureBmp As New Bitmap(1, 1)
-        ''' <summary>The height a text takes at a width on g or, when g is Nothing, in report units as the report builder measures it.</summary>
-        Friend Shared Function TextHeight(g As Graphics, text As String, font As Font, width As Single, sf As StringFormat) As Single
-            If g IsNot Nothing Then Return g.MeasureString(text, font, New SizeF(width, 100000), sf).Height
+        ''' <summary>The height a text takes at a width (and the number of its lines) on g or, when g is Nothing, in report units as
+        ''' the report builder measures it.</summary>
+        Friend Shared Function TextHeight(g As Graphics, text As String, font As Font, width As Single, sf As StringFormat, Optional ByRef lines As Integer = 0) As Single
+            Dim fitted As Integer
+            If g IsNot Nothing Then Return g.MeasureString(text, font, New SizeF(width, 100000), sf, fitted, lines).Height
             SyncLock measureBmp
                 Using mg = Graphics.FromImage(measureBmp)
                     mg.PageUnit = GraphicsUnit.Pixel
-                    Return mg.MeasureString(text, font, New SizeF(width, 100000), sf).Height
+                    Return mg.MeasureString(text, font, New SizeF(width, 100000), sf, fitted, lines).Height
                 End Using
             End SyncLock
+        End Function
+
+        ''' <summary>The lines a text breaks into at a width in report units (measured left aligned: centred, GDI+ miscounts the
+        ''' characters of a first line about as wide as the box).</summary>
+        Private Shared Function ReportLines(text As String, font As Font, width As Single) As IEnumerable(Of String)
+            Dim res As New List(Of String), fitted, lines As Integer
+            SyncLock measureBmp
+                Using mg = Graphics.FromImage(measureBmp), sf = MakeFormat(TextAlignment.TopLeft, True)
+                    mg.PageUnit = GraphicsUnit.Pixel
+                    While text.Length > 0
+                        mg.MeasureString(text, font, New SizeF(width, 1), sf, fitted, lines)
+                        Dim line = text.Substring(0, Math.Max(1, fitted))
+                        text = text.Substring(line.Length)
+                        ' A line broken at a space does not count the space, as the last line and one that ends in a line break do.
+                        res.Add(If(line.EndsWith(vbLf) OrElse text.Length = 0, line, line.TrimEnd(" "c)).TrimEnd(ControlChars.Cr, ControlChars.Lf))
+                    End While
+                End Using
+            End SyncLock
+            Return res
         End Function
 
         ''' <summary>A page drawn on a white bitmap at the given resolution.</summary>
