@@ -18,8 +18,8 @@ Public Class lorlaVia_KeHoachMonChiTietLienThong
     Dim mID_lops As String = "-1"
     Dim misChoPhepThaoTacKhacKhoa As Boolean = False
     ''' <summary>
-    ''' Assigned only after the subject dialog is confirmed. Scheduling and deleting week hours call
-    ''' it, so that dialog must have been confirmed once first.
+    ''' Made when the screen opens and made again when the subject dialog is confirmed. Scheduling and
+    ''' deleting week hours call it.
     ''' </summary>
     Dim mkhMonCT As New ESS.Bussines.KehoachMonChiTiet_BLL
     ''' <summary>
