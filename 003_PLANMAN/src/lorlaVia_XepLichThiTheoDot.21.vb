@@ -180,13 +180,13 @@ TCT_DotThi b ON a.ID_dot_thi = b.ID_dot_thi
             SplashScreenManager.ShowForm(Me, GetType(waitForm), False, False, False)
             SplashScreenManager.Default.SetWaitFormDescription("Đang nạp dữ liệu lịch thi ...")
 
-            ' The join with TCT_DotThi_ThiSinh gives one row per candidate, so the rows counted
-            ' later are students. Duration is taken as 30 minutes per period; for example, 3
+            ' The join with TCT_DotThi_ThiSinh gives the candidates, counted later as students.
+            ' Duration is taken as 30 minutes per period; for example, 3
             ' periods give 90.
             Dim sql As String = String.Format("SELECT tg.Gio_bat_dau, ISNULL(tg.Gio_bat_dau_code,0) AS Gio_bat_dau_code, dg.Gio_ket_thuc, ISNULL(dg.Gio_ket_thuc_code,0) AS Gio_ket_thuc_code, 
 cn.Chuyen_nganh, cn.ID_chuyen_nganh, h.Khoa_hoc, H.Ten_lop, f.ID_sv, c.ID_mon, c.Ten_mon, e.ID_khoa, e.Ten_khoa, b.ID_hinh_thuc, htt.Ten_hinh_thuc, ch.Ca, ch.Ten_ca, a.Ngay_thi, (a.So_tiet * 30) Thoi_gian_lam_bai 
 FROM TCT_DotThi_Phong a JOIN 
-TCT_DotThi_Mon b ON a.ID_dot_thi = b.ID_dot_thi And a.[Group] = b.[Group] And a.ID_thanh_phan_thi = b.ID_thanh_phan_thi LEFT JOIN 
+TCT_DotThi_Mon b ON a.ID_dot_thi = b.ID_dot_thi And a.ID_mons = b.ID_mon And a.[Group] = b.[Group] And a.ID_thanh_phan_thi = b.ID_thanh_phan_thi LEFT JOIN 
 dmMonHoc c ON b.ID_mon = c.ID_mon LEFT JOIN 
 dmBoMon d ON c.ID_bm = d.ID_bm LEFT JOIN 
 dmKhoa e ON d.ID_khoa = e.ID_khoa JOIN 
@@ -214,9 +214,9 @@ ORDER BY cn.Chuyen_nganh, h.Khoa_hoc, e.Ten_khoa, c.Ten_mon", luDot.EditValue)
                 ' Dates inside # # are read month first, hence the MM-dd-yyyy format.
                 Dim dt_tmp As DataTable = SelectToTable(dtAll, String.Format("ID_chuyen_nganh = {0} AND Khoa_hoc = {1} AND ID_mon = {2} AND ID_khoa = {3} AND ID_hinh_thuc = {4} AND Ca = {5} AND Ngay_thi = #{6}# AND Thoi_gian_lam_bai = {7}",
                                                Row("ID_chuyen_nganh").ToString, Row("Khoa_hoc").ToString, Row("ID_mon").ToString, Row("ID_khoa").ToString, Row("ID_hinh_thuc").ToString, Row("Ca").ToString, CDate(Row("Ngay_thi").ToString()).ToString("MM-dd-yyyy"), Row("Thoi_gian_lam_bai").ToString))
-                ' This is the number of candidate rows, meaning students for this subject, cohort,
-                ' shift, day and duration.
-                Row("So_luong") = dt_tmp.Rows.Count
+                ' This is the number of students for this subject, cohort, shift, day and duration
+                ' (a candidate has a row for each of the subject's credit classes in the round).
+                Row("So_luong") = dt_tmp.DefaultView.ToTable(True, "ID_sv").Rows.Count
                 Row("Ten_lops") = GetTableList(dt_tmp, "Ten_lop")
             Next
 

@@ -216,6 +216,29 @@ Public Class ExamScheduleReportTests
     End Sub
 
     <Fact>
+    Public Sub TongHopLichThiKetThuc_ListsEachSubjectOnlyOnTheDayOfItsRooms_CountingACandidateOnce()
+        WithSchedule("PRITELIX", Sub(frm, d)
+                         Dim mon2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XLT02', N'Môn thi hai', " & d("dmBoMon") & ")")
+                         Dim lop2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & d("PLAN_MonTinChi_TC") & ", N'XLT-LHP2', 0)")
+                         Dim phong = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, ID_phong, ID_co_so, Ngay_thi, Tu_tiet, So_tiet, Si_so) VALUES (" &
+                                           d("TCT_DotThi") & ", N'" & mon2 & "', 1, 0, N'P 2', " & d("dmPhongHoc") & ", " & d("dmCoSoDaoTao") & ", '" & Year & "-12-19', 1, 2, 1)")
+                         Try
+                             Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv, SBD) VALUES (" & phong & ", N'XLT1', N'002')")
+                             For Each m In {d("dmMonHoc") & ", " & lop2, mon2 & ", 0"}
+                                 Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, ID_lop_tc, [Group], ID_thanh_phan_thi, So_tin_chi, ID_hinh_thuc) VALUES (" & d("TCT_DotThi") & ", " & m & ", 1, 0, 3, " & d("dmHinhThucThi") & ")")
+                             Next
+                             Dim t = Press(frm.btnTongHopLichThiKetThuc)
+                             Assert.Equal({"1 Môn lịch thi 18/12/" & Year, "1 Môn thi hai 19/12/" & Year},
+                                          Enumerable.Range(1, t.Count - 5).Where(Function(i) t(i).StartsWith("Môn ")).Select(Function(i) t(i - 1) & " " & t(i) & " " & t(i + 4)))
+                         Finally
+                             Connect.Execute("DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & phong)
+                             Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lop2)
+                             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon2)
+                         End Try
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TongHopSoLuongCoiThiCBCT_CountsTheDaysRoomsAndSupervisors()
         WithSchedule("", Sub(frm, d) Assert.Equal({"1", "1", "1"}, Press(frm.btnTongHopSoLuongCoiThiCBCT).SkipWhile(Function(x) Not x.EndsWith("/" & Year)).Skip(1).Take(3)))
     End Sub
