@@ -191,7 +191,7 @@ WHERE a.ID_dot_thi = " & luDot.EditValue
             '##########################################
             mdtTiet = Connect.SelectTable(" Select a.*, CONCAT(Replace(Gio_bat_dau, N' giờ ',N'h'),' - ',REPLACE(Gio_ket_thuc,N' giờ ',N'h')) AS Thoi_gian, b.Ten_ca 
  FROM dmGioThi a JOIN 
- dmCaHoc b ON b.Ca = a.Ca", True, 0)
+ dmCaHoc b ON b.Ca = a.Ca ORDER BY a.Tiet", True, 0)
             ' The row index t is treated as the zero-based period number, matching Tu_tiet - 1
             ' from the queries, and Tiet is shown as t + 1.
             For t As Integer = 0 To mdtTiet.Rows.Count - 1

@@ -239,6 +239,22 @@ Public Class ExamScheduleReportTests
     End Sub
 
     <Fact>
+    Public Sub Timetable_ShowsEachPeriodsOwnTimes_WithTheRoomOnTheRowOfItsStart_WhenTheFirstPeriodIsEnteredLast()
+        WithSchedule("", Sub(frm, d)
+                         Dim gio0 = NewId("INSERT INTO dmGioThi (Ca, Thu_tu_ca, Tiet, Gio_bat_dau, Gio_bat_dau_code, Gio_ket_thuc, Gio_ket_thuc_code) VALUES (91, 1, 0, N'06:15', N'061500', N'07:00', N'070000')")
+                         Try
+                             frm.btnTaiDuLieu.PerformClick()
+                             Dim rows = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)()
+                             Assert.Equal({"1 06:15 - 07:00", "2 07:00 - 07:45", "3 07:45 - 08:30"}, rows.Select(Function(r) r("Tiet") & " " & r("Thoi_gian")))
+                             Dim room = CType(frm.grcDanhSachPhong.DataSource, DataTable).Rows(0)
+                             Assert.StartsWith(room("Gio_bat_dau").ToString(), rows(CInt(room("Tu_tiet")) - 1)("Thoi_gian").ToString())
+                         Finally
+                             Connect.Execute("DELETE FROM dmGioThi WHERE ID = " & gio0)
+                         End Try
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TongHopSoLuongCoiThiCBCT_CountsTheDaysRoomsAndSupervisors()
         WithSchedule("", Sub(frm, d) Assert.Equal({"1", "1", "1"}, Press(frm.btnTongHopSoLuongCoiThiCBCT).SkipWhile(Function(x) Not x.EndsWith("/" & Year)).Skip(1).Take(3)))
     End Sub
