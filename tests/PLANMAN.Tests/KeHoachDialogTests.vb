@@ -206,6 +206,46 @@ Public Class KeHoachDialogTests
         End Try
     End Sub
 
+    ' 207: Delete pressed over weeks of a row other than the grid's first (the form's KeyDown reloads the grid before the
+    ' grid's KeyUp deletes), confirmed, removes that row's weeks and leaves the first row's.
+    <Fact>
+    Public Sub XuatTKB_DeleteOnALaterRow_RemovesThatRowsWeeksOnly()
+        Const namHoc As String = "2073-2074"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim lops = {0, 1}.Select(Function(i) NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'XTD-LOP" & i & "', " & (74 - i) & ", 0)")).ToArray()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'XTD-M1', N'Môn xóa dòng')")
+        Dim khs = lops.Select(Function(l) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, STT_mon) VALUES (" & l & ", " & idMon & ", 1, N'" & namHoc & "', 8, 0, 1)")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES " & String.Join(", ", khs.SelectMany(Function(k) {plan(1), plan(2)}.Select(Function(t) "(" & k & ", " & t & ", 4)"))))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmKeHoachMonChiTiet_Xuat_TKB()
+                frm.Show()
+                Using open = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                        CType(d, frmKeHoachMonChiTietOpen).luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                                        CType(d, frmKeHoachMonChiTietOpen).cmdOpen.PerformClick()
+                                                                    End Sub)
+                    frm.cmdOpen.PerformClick()
+                End Using
+                Dim fg = frm.fg
+                Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "ID_kh_mon")) = khs(1).ToString)
+                Assert.True(r > fg.Rows.Fixed)
+                fg.Select(r, fg.Cols.IndexOf("T." & plan(1)), r, fg.Cols.IndexOf("T." & plan(2)))
+                Using answer As New Dialogs("Yes")
+                    For Each k In {Tuple.Create(CType(frm, Control), "OnKeyDown"), Tuple.Create(CType(fg, Control), "OnKeyUp")}
+                        GetType(Control).GetMethod(k.Item2, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(k.Item1, {New KeyEventArgs(Keys.Delete)})
+                    Next
+                End Using
+            End Using
+            Assert.Equal({khs(0), khs(0)}, Connect.SelectTable("SELECT ID_kh_mon FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", khs) & ")").Rows.Cast(Of DataRow).Select(Function(x) CInt(x(0))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", khs) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", khs) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Placing periods by hand on the subject-plan screen (102): the dialog shows the subject's theory, practice and total
     ' periods, the periods a week edited in it are totalled under its grid, and the week cells take theory plus practice, the week keeping each apart.
     <Fact>

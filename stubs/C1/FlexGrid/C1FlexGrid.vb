@@ -312,8 +312,7 @@ Namespace C1.Win.C1FlexGrid
                 Next
                 _rows.Count = _rows.Fixed + _view.Count
                 _updating -= 1
-                _row = If(_rows.Count > _rows.Fixed, _rows.Fixed, -1)
-                _rowSel = _row
+                If Math.Min(_row, _rowSel) < _rows.Fixed OrElse Math.Max(_row, _rowSel) >= _rows.Count Then _row = If(_rows.Count > _rows.Fixed, _rows.Fixed, -1) : _rowSel = _row
                 LayoutChanged()
             End Set
         End Property
