@@ -227,6 +227,42 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' After periods typed into a subject's week (the grid bound again to its own table), "Xóa môn học này" deletes that
+    ' subject, the focused one, and leaves the class's first subject.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_DeletesTheSubjectJustGivenTypedPeriods()
+        Const namHoc As String = "2081-2082"
+        Dim plan = NewTermPlan(namHoc)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'XM-LOP1', 81, 0)")
+        Dim mons = {"XM-M1", "XM-M2"}.Select(Function(k) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & k & "', N'Môn " & k & "')")).ToArray()
+        Dim kms = mons.Select(Function(m, i) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, STT_mon) VALUES (" & idLop & ", " & m & ", 1, N'" & namHoc & "', 30, 0, " & (i + 1) & ")")).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenTermPlan(namHoc, seen),
+                  answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is frmKeHoachMonChiTietXepTiet Then CType(d, frmKeHoachMonChiTietXepTiet).cmdSave.PerformClick()
+                                             d.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")?.PerformClick()
+                                         End Sub)
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = kms(1))
+                view.ClearSelection()
+                view.FocusedRowHandle = h
+                view.FocusedColumn = view.Columns("T." & plan(1))
+                view.SelectCell(h, view.Columns("T." & plan(1)))
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach.Controls.OfType(Of DataGridView)().First(), {New KeyPressEventArgs("3"c)})
+                frm.btnMnXoaMon.PerformClick()
+            End Using
+            Assert.Equal({kms(0)}, Connect.SelectTable("SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", kms) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Copying the focused class's weekly periods to the other classes chosen, for the subjects they plan too, each week
     ' keeping its theory and practice periods apart.
     <Fact>

@@ -324,11 +324,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim old = _focused
             _focused = GridControl.InvalidRowHandle
             EnsureRows()
-            If RowCountInternal() > 0 AndAlso Not IsLookUpView Then _focused = FirstFocusableHandle()
+            ' (the list the view already shows, bound again, keeps its focused row as well)
+            If RowCountInternal() > 0 AndAlso Not IsLookUpView Then _focused = If(_list Is oldList AndAlso IsValidRowHandle(old), old, FirstFocusableHandle())
             If Host IsNot Nothing Then Host.SyncAll()
             RaiseOther(4, EventArgs.Empty)
             ' A new source moves focus to another row even when its number is unchanged.
-            If old <> _focused OrElse _focused <> GridControl.InvalidRowHandle Then OnFocusedRowChanged(old, _focused)
+            If old <> _focused OrElse (_focused <> GridControl.InvalidRowHandle AndAlso _list IsNot oldList) Then OnFocusedRowChanged(old, _focused)
         End Sub
 
         ''' Stops listening to the data source (the grid is disposed); raises no events.
