@@ -248,8 +248,10 @@ Namespace DevExpress.XtraPrinting
                         mg.MeasureString(text, font, New SizeF(width, 1), sf, fitted, lines)
                         Dim line = text.Substring(0, Math.Max(1, fitted))
                         text = text.Substring(line.Length)
-                        ' A line broken at a space does not count the space, as the last line and one that ends in a line break do.
+                        ' A line broken at a space does not count the space, as the last line and one that ends in a line break do;
+                        ' Mono's measure ends the line before that space, which is dropped, not left to begin the next line.
                         res.Add(If(line.EndsWith(vbLf) OrElse text.Length = 0, line, line.TrimEnd(" "c)).TrimEnd(ControlChars.Cr, ControlChars.Lf))
+                        If Not line.EndsWith(vbLf) Then text = text.TrimStart(" "c)
                     End While
                 End Using
             End SyncLock
