@@ -191,12 +191,12 @@ Namespace DevExpress.XtraPrinting
                             Dim fits = TextHeight(Nothing, text, font, inner.Width, sf, lines) <= inner.Height
                             ' A border narrower than a pixel (at a zoom below 1) is drawn a pixel wide, and GDI+ rounds the glyphs of a
                             ' small text up by a pixel: the text keeps two pixels below a top border, which its first line would run into.
-                            ' A wider one is drawn across the box's top edge: the text starts a border's width lower (in the room the
-                            ' report grows a row by), where a stacked accent stays clear of it.
+                            ' A wider one is drawn across the box's top edge: a top-aligned text starts a border's width lower (in the
+                            ' room the report grows a row by), where a stacked accent stays clear of it.
                             If (b.Borders And BorderSide.Top) <> 0 AndAlso b.BorderWidth * dpi / 96.0F * scale < 0.99F Then
                                 inner.Y += 2 / scale
                                 inner.Height = Math.Max(1, inner.Height - 2 / scale)
-                            ElseIf (b.Borders And BorderSide.Top) <> 0 Then
+                            ElseIf (b.Borders And BorderSide.Top) <> 0 AndAlso sf.LineAlignment = StringAlignment.Near Then
                                 inner.Y += b.BorderWidth * dpi / 96.0F
                             End If
                             ' GDI+ rounds each glyph to device pixels, so a text's width does not scale with the drawing: a text
