@@ -313,6 +313,7 @@ Namespace C1.Win.C1FlexGrid
                 _rows.Count = _rows.Fixed + _view.Count
                 _updating -= 1
                 If Math.Min(_row, _rowSel) < _rows.Fixed OrElse Math.Max(_row, _rowSel) >= _rows.Count Then _row = If(_rows.Count > _rows.Fixed, _rows.Fixed, -1) : _rowSel = _row
+                If Math.Max(_col, _colSel) >= _cols.Count Then _col = If(_cols.Count > _cols.Fixed, _cols.Fixed, -1) : _colSel = _col
                 LayoutChanged()
             End Set
         End Property
