@@ -246,6 +246,39 @@ Public Class KeHoachDialogTests
         End Try
     End Sub
 
+    ' 207: Mở học kỳ on a term of two weeks, then on a term of one: the grid's week headers are the second term's only.
+    <Fact>
+    Public Sub XuatTKB_OpeningATermOfFewerWeeks_ShowsOnlyItsWeeks()
+        Const namHoc As String = "2078-2079"
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & plan(0) & ", 3, '2091-01-08', '2091-01-14')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (2, N'" & namHoc & "', 3, 3)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'XTK-LOP1', 78, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'XTK-M1', N'Môn hai kỳ')")
+        Dim khs = {1, 2}.Select(Function(k) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, STT_mon) VALUES (" & idLop & ", " & idMon & ", " & k & ", N'" & namHoc & "', 8, 0, 1)")).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmKeHoachMonChiTiet_Xuat_TKB()
+                frm.Show()
+                For Each hk In {1, 2}
+                    Using open = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                            CType(d, frmKeHoachMonChiTietOpen).luHocKyNamHoc.EditValue = hk & ";" & namHoc
+                                                                            CType(d, frmKeHoachMonChiTietOpen).cmdOpen.PerformClick()
+                                                                        End Sub)
+                        frm.cmdOpen.PerformClick()
+                    End Using
+                Next
+                Dim fg = frm.fg
+                Assert.Equal({"3"}, Enumerable.Range(fg.Cols.Fixed, fg.Cols.Count - fg.Cols.Fixed).Select(Function(c) Convert.ToString(fg(2, c))).Where(Function(t) t <> ""))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", khs) & ")")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Placing periods by hand on the subject-plan screen (102): the dialog shows the subject's theory, practice and total
     ' periods, the periods a week edited in it are totalled under its grid, and the week cells take theory plus practice, the week keeping each apart.
     <Fact>

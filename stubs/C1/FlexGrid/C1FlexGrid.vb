@@ -285,6 +285,8 @@ Namespace C1.Win.C1FlexGrid
             End Get
             Set(value As Object)
                 If _view IsNot Nothing Then RemoveHandler _view.ListChanged, AddressOf OnViewChanged
+                ' Another source makes the bound columns and data rows afresh (the same one again keeps their settings).
+                Dim fresh = value IsNot _dataSource
                 _dataSource = value
                 _view = Nothing
                 If TypeOf value Is DataView Then
@@ -302,6 +304,7 @@ Namespace C1.Win.C1FlexGrid
                 AddHandler _view.ListChanged, AddressOf OnViewChanged
                 _updating += 1
                 Dim fields = _view.Table.Columns
+                If fresh Then _cols.Count = _cols.Fixed : _rows.Count = _rows.Fixed
                 _cols.Count = _cols.Fixed + fields.Count
                 For i = 0 To fields.Count - 1
                     Dim c = _cols(_cols.Fixed + i)
