@@ -1,7 +1,10 @@
 Public Class rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy_Sub_Right
     Dim i As Integer = 0
+    Private Sub Report_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        i = 0
+    End Sub
     Private Sub Detail_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Detail.BeforePrint
-        ' Never reset on this instance, so the first detail row shows 1.
+        ' Reset each time the report starts printing, so the first detail row shows 1.
         i += 1
         STT.Text = i
     End Sub
