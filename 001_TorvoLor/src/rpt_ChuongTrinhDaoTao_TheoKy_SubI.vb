@@ -13,9 +13,6 @@ Public Class rpt_ChuongTrinhDaoTao_TheoKy_SubI
         Me.ThucHanh.DataBindings.Add("Text", DataSource, "Thuc_hanh")
         Me.Header_ky.DataBindings.Add("Text", DataSource, "Ten_lop_ky")
         Me.Tu_chon.DataBindings.Add("Text", DataSource, "Tu_chon")
-    End Sub
-
-    Private Sub GroupHeader1_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles GroupHeader1.BeforePrint
         ' A new header prints whenever Ten_lop_ky changes.
         Dim group As New DevExpress.XtraReports.UI.GroupField("Ten_lop_ky")
         Me.GroupHeader1.GroupFields.Add(group)
