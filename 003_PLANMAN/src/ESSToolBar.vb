@@ -95,7 +95,7 @@ Public Class ESSToolBar
 
     Private Sub ESSToolBar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadComboBox()
-        loader = True
+        loader = mdvLop IsNot Nothing
     End Sub
 
 
@@ -103,8 +103,7 @@ Public Class ESSToolBar
         If Not loader Then Exit Sub
 
         Dim dv As DataView = clsLop.Khoa().DefaultView
-        ' "1=1" lets every clause be appended with " AND ", e.g. programme 2 and department 5 give
-        ' "1=1 AND ID_he=2 AND ID_khoa=5".
+        ' "1=1" lets every clause be appended with " AND ", e.g. programme 2 gives "1=1 AND ID_he=2".
         Dim filter = "1=1"
         ' An empty selection reads as Nothing, which compares as 0, so both 0 and -1 mean not
         ' chosen.
@@ -114,12 +113,8 @@ Public Class ESSToolBar
         Else
             mID_he = -1
         End If
-        If cmbID_khoa.ComboBox.SelectedValue > 0 Then
-            filter += " AND ID_khoa=" + cmbID_khoa.ComboBox.SelectedValue.ToString
-            mID_khoa = cmbID_khoa.ComboBox.SelectedValue
-        Else
-            mID_khoa = -1
-        End If
+        ' The department list is refilled and cleared below, so its old choice adds no clause.
+        mID_khoa = -1
         dv.RowFilter = filter
         FillCombo(cmbID_khoa.ComboBox, dv.Table)
         ' Clearing the refilled list can raise its own SelectedIndexChanged, which then refills
@@ -143,6 +138,13 @@ Public Class ESSToolBar
             mKhoa_hoc = -1
         End If
         dv.RowFilter = filter
+        ' Stored before the refill below, whose handlers already tell the host.
+        If cmbID_khoa.ComboBox.SelectedValue > 0 Then
+            filter += " AND ID_khoa=" + cmbID_khoa.ComboBox.SelectedValue.ToString
+            mID_khoa = cmbID_khoa.ComboBox.SelectedValue
+        Else
+            mID_khoa = -1
+        End If
         FillCombo(cmbKhoa_hoc.ComboBox, dv.Table)
         cmbKhoa_hoc.ComboBox.SelectedIndex = -1
         mdvLop.RowFilter = filter
