@@ -88,13 +88,13 @@ Public Class ESSToolBar_Full
     End Sub
     Private Sub ESSToolBar_Load(ByVal sender As System.Object, ByVal e As EventArgs) Handles Me.Load
         LoadComboBox()
-        loader = True
+        loader = (mdvLop IsNot Nothing)
     End Sub
     Private Sub cmbID_he_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbID_he.SelectedIndexChanged
         If loader = True Then
             Dim dvKhoa As DataView = clsLop.Khoa.DefaultView
-            ' The "1=1" seed lets every clause be appended as " AND ...". With HỆ=2 and KHOA=5 the
-            ' filter is "1=1 AND ID_he=2 AND ID_khoa=5".
+            ' The "1=1" seed lets every clause be appended as " AND ...". With HỆ=2 the
+            ' filter is "1=1 AND ID_he=2".
             Dim strRowfil As String = "1=1"
             ' SelectedValue is an Object compared late-bound. An empty or cleared combo has no
             ' value, does not pass "> 0", and adds no clause.
@@ -104,12 +104,8 @@ Public Class ESSToolBar_Full
             Else
                 mID_he = -1
             End If
-            If cmbID_khoa.ComboBox.SelectedValue > 0 Then
-                strRowfil = strRowfil & " AND ID_khoa=" & cmbID_khoa.ComboBox.SelectedValue.ToString
-                mID_khoa = cmbID_khoa.ComboBox.SelectedValue
-            Else
-                mID_khoa = -1
-            End If
+            ' The faculty list is refilled and cleared below, so its old choice adds no clause.
+            mID_khoa = -1
             dvKhoa.RowFilter = strRowfil
             FillCombo(cmbID_khoa.ComboBox, dvKhoa.Table)
             ' Clearing the refilled child list means the next level waits for a fresh choice
@@ -135,6 +131,13 @@ Public Class ESSToolBar_Full
                 mKhoa_hoc = -1
             End If
             dvKhoa_hoc.RowFilter = strRowfil
+            ' Stored before the refill below, whose handlers already tell the host.
+            If cmbID_khoa.ComboBox.SelectedValue > 0 Then
+                strRowfil = strRowfil & " AND ID_khoa=" & cmbID_khoa.ComboBox.SelectedValue.ToString
+                mID_khoa = cmbID_khoa.ComboBox.SelectedValue
+            Else
+                mID_khoa = -1
+            End If
             FillCombo(cmbKhoa_hoc.ComboBox, dvKhoa_hoc.Table)
             cmbKhoa_hoc.ComboBox.SelectedIndex = -1
             mdvLop.RowFilter = strRowfil
@@ -204,6 +207,9 @@ Public Class ESSToolBar_Full
         End If
         If cmbKhoa_hoc.ComboBox.SelectedValue > 0 Then
             strRowfil = strRowfil & " AND Khoa_hoc=" & cmbKhoa_hoc.ComboBox.SelectedValue.ToString
+        End If
+        If cmbID_nganh.ComboBox.SelectedValue > 0 Then
+            strRowfil = strRowfil & " AND ID_nganh=" & cmbID_nganh.ComboBox.SelectedValue.ToString
         End If
         If cmbID_chuyen_nganh.ComboBox.SelectedValue > 0 Then
             strRowfil = strRowfil & " AND ID_chuyen_nganh=" & cmbID_chuyen_nganh.ComboBox.SelectedValue.ToString
