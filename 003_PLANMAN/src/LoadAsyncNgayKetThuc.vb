@@ -23,15 +23,15 @@ Module LoadAsyncNgayKetThuc
         If dtb Is Nothing Then Exit Sub
         ReDim NgayKetThucArr(dtb.Rows.Count - 1)
         ' A cancelled source can't be reused, so each load gets a new one.
-        cancelTaskSourceGridView = New CancellationTokenSource
-        Task.Factory.StartNew(Sub() AsyncLoadNgayKetThuc(cancelTaskSourceGridView), cancelTaskSourceGridView)
+        Dim cts As New CancellationTokenSource
+        cancelTaskSourceGridView = cts
+        Dim arr() As String = NgayKetThucArr
+        Task.Factory.StartNew(Sub() AsyncLoadNgayKetThuc(cts, dtb, arr), cts.Token)
     End Sub
 
-    Private Sub AsyncLoadNgayKetThuc(cancelSource As CancellationTokenSource)
-        Dim dtb As DataTable = TryCast(myView.GridControl.DataSource, DataTable)
-        ' Holds the array this pass started with, so a data source change doesn't redirect these
-        ' writes.
-        Dim imgArr() As String = NgayKetThucArr
+    Private Sub AsyncLoadNgayKetThuc(cancelSource As CancellationTokenSource, dtb As DataTable, imgArr() As String)
+        ' Uses the table and array this pass was started with, so a data source change doesn't
+        ' redirect these writes.
         For i As Integer = 0 To dtb.Rows.Count - 1
             If Not cancelSource.Token.IsCancellationRequested Then
                 ' Rows whose ID_lop_tc is not numeric get no entry and keep showing "Loading...".
@@ -56,13 +56,13 @@ Module LoadAsyncNgayKetThuc
                 Dim listIndex As Integer = myView.GetDataSourceRowIndex(e.RowHandle)
                 ' Nothing means this row's date hasn't been fetched yet.
                 If listIndex > -1 AndAlso NgayKetThucArr(listIndex) IsNot Nothing Then
-                    e.CellValue = NgayKetThucArr(listIndex)
+                    e.DisplayText = NgayKetThucArr(listIndex)
                 Else
-                    e.CellValue = "Loading..."
+                    e.DisplayText = "Loading..."
                 End If
             End If
 
-            e.Handled = True
+            e.Handled = False
         End If
     End Sub
 
