@@ -23,7 +23,7 @@ Public Class Plan_KeHoachMonLuaChonThanhPhanMon
 
     ''' <summary>
     ''' Brings the stored table into line with the left grid. Stored rows whose Loai_tiet is gone
-    ''' from the grid are deleted, types stored exactly once get their He_so updated, and every
+    ''' from the grid are deleted, types already stored get their He_so updated, and every
     ''' other grid row is inserted.
     ''' </summary>
     Private Sub btnCapNhat_Click(sender As Object, e As EventArgs) Handles btnCapNhat.Click
@@ -48,7 +48,7 @@ Public Class Plan_KeHoachMonLuaChonThanhPhanMon
                     End If
                 Next
                 For Each dr As DataRow In dtb.Rows
-                    If dt.Select(String.Format("Loai_tiet = '{0}'", dr("Loai_tiet"))).Length = 1 Then
+                    If dt.Select(String.Format("Loai_tiet = '{0}'", dr("Loai_tiet"))).Length >= 1 Then
                         Dim updParam(1) As SqlClient.SqlParameter
                         updParam(0) = New SqlClient.SqlParameter("@He_so", dr("He_so"))
                         updParam(1) = New SqlClient.SqlParameter("@Loai_tiet", dr("Loai_tiet"))
@@ -63,11 +63,12 @@ Public Class Plan_KeHoachMonLuaChonThanhPhanMon
                 Next
             End If
             MessageBox.Show("Thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            ' Set only after every statement has run; any failure leaves it False and shows no
-            ' message.
+            ' Set only after every statement has run; any failure leaves it False and shows the
+            ' error.
             Me.Tag = True
         Catch ex As Exception
             Me.Tag = False
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -106,6 +107,8 @@ Public Class Plan_KeHoachMonLuaChonThanhPhanMon
             grcDanhMuc.DataSource = dt
             grcDanhSach.DataSource = dtb
         Catch ex As Exception
+            btnCapNhat.Enabled = False
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
