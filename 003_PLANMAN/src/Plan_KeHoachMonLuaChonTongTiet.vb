@@ -42,9 +42,8 @@ Public Class Plan_KeHoachMonLuaChonTongTiet
 
                 For Each rowTable As DataRow In tableView.Rows
                     Dim BGcoTrongPM = table.Select($"Loai_tiet = '{rowTable("Loai_tiet")}'")
-                    ' Only an exact single match updates. Zero matches, or more than one, fall
-                    ' through to an insert.
-                    If BGcoTrongPM.Length = 1 Then
+                    ' One or more matches update. Only zero matches fall through to an insert.
+                    If BGcoTrongPM.Length >= 1 Then
                         Dim paramUpdate(1) As SqlParameter
                         paramUpdate(0) = New SqlParameter("@He_so", rowTable("He_so"))
                         paramUpdate(1) = New SqlParameter("@Loai_tiet", rowTable("Loai_tiet"))
@@ -65,8 +64,9 @@ Public Class Plan_KeHoachMonLuaChonTongTiet
             MessageBox.Show("Thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Tag = True
         Catch ex As Exception
-            ' A failure gives no message; it only leaves Tag False.
+            ' A failure shows the message and leaves Tag False.
             Me.Tag = False
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -113,7 +113,8 @@ Public Class Plan_KeHoachMonLuaChonTongTiet
             grcDanhSach.DataSource = table
             GenTongTiet()
         Catch ex As Exception
-
+            btnCapNhat.Enabled = False
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
