@@ -190,7 +190,7 @@ WHERE c.ID_mon = " & row("ID_mon") & " AND b.Huy_lop = 0 AND a.Thu >= 0 AND a.Ti
     ''' <summary>
     ''' Copies every session of each class listed for this run in ML_XepTKB_LopTinChi into
     ''' ML_XepTKB_SuKien, setting the three flags from the session's current values; any error is
-    ''' discarded without notice to the caller.
+    ''' passed on to the caller.
     ''' </summary>
     Public Shared Sub SuKienLopsInsert(ID_xep_tkb As Integer)
         Try
@@ -206,6 +206,7 @@ FROM dbo.PLAN_SukiensTinChi_TC sk WHERE EXISTS
     SELECT ID_lop_tc FROM dbo.ML_XepTKB_LopTinChi WHERE ID_xep_tkb = " & ID_xep_tkb & " And ID_lop_tc = sk.ID_lop_tc 
 )")
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -221,6 +222,7 @@ CASE WHEN LEN(sk.ID_cb) = 36 THEN CONVERT(BIT, 1) Else CONVERT(BIT,0) End As isD
 CASE WHEN sk.ID_phong > =0 AND sk.Tiet >= 0 THEN CONVERT(BIT,1) ELSE CONVERT(BIT,0) END AS isDa_xep_phong  
 FROM dbo.PLAN_SukiensTinChi_TC sk WHERE sk.ID_lop_tc = " & ID_lop_tc)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 End Class
