@@ -254,7 +254,7 @@ Partial Public Class ThongKes
                     If liThamSoGiaoViens.ContainsKey(rowGvBan("ID_cb")) Then
                         liCapThuTiet.AddRange(liThamSoGiaoViens(rowGvBan("ID_cb")))
                     End If
-                    Dim gvUuTiens = mdtGvUuTien.Select("ID_cb = '" & rowGvBan("ID_cb") & "' AND (isGiai_doan = 'False' OR (Tu_ngay <= #" & dtTuNgay.ToString("MM-dd-yyyy") & "# AND #" & dtTuNgay.ToString("MM-dd-yyyy") & "# <= Den_ngay))")
+                    Dim gvUuTiens = mdtGvBan.Select("ID_cb = '" & rowGvBan("ID_cb") & "' AND (isGiai_doan = 'False' OR (Tu_ngay <= #" & dtTuNgay.ToString("MM-dd-yyyy") & "# AND #" & dtTuNgay.ToString("MM-dd-yyyy") & "# <= Den_ngay))")
                     If gvUuTiens.Length > 0 Then
                         MapGvCapThuTiet(liCapThuTiet, gvUuTiens)
                     End If
@@ -335,15 +335,15 @@ Partial Public Class ThongKes
                                     End If
 
                                     ' A Ca_hoc of -1 puts no shift rule on the event. Otherwise,
-                                    ' slots whose Ca equals Ca_hoc are skipped.
-                                    If Not CInt(rowSuKien("Ca_hoc").ToString) = -1 AndAlso capThuTiet.Ca = CInt(rowSuKien("Ca_hoc").ToString) Then
-                                        'Đáp ứng lịch cố định ca => Bỏ qua
+                                    ' slots whose Ca differs from Ca_hoc are skipped.
+                                    If Not CInt(rowSuKien("Ca_hoc").ToString) = -1 AndAlso capThuTiet.Ca <> CInt(rowSuKien("Ca_hoc").ToString) Then
+                                        'Không đáp ứng lịch cố định ca => Bỏ qua
                                         Continue For
                                     End If
 
                                     'Kiểm tra trùng thứ tiết đã xếp (0: Thữ, 1: Tiết)
                                     'Thứ tiết đã xếp cho - Lớp - Môn
-                                    If liThuTietMonDaXeps.Contains(capThuTiet) = True Then
+                                    If liThuTietMonDaXeps.Any(Function(x) x.Thu = capThuTiet.Thu AndAlso x.Tiet >= capThuTiet.Tiet AndAlso x.Tiet < capThuTiet.Tiet + rowSuKien("So_tiet")) Then
                                         Continue For
                                     End If
 
@@ -462,6 +462,7 @@ Partial Public Class ThongKes
                                     MapLich(dtLop, rowSuKien("ID_su_kien"), capThuTiet)
                                     MapLich(mdtSuKienDaXep, rowSuKien("ID_su_kien"), capThuTiet)
                                     MapLich(dtSuKien, rowSuKien("ID_su_kien"), capThuTiet)
+                                    AddThuTietDaXep(liThuTietMonDaXeps, capThuTiet.Thu, capThuTiet.Tiet, rowSuKien("So_tiet"))
 
                                     ' The first slot that passes every check is taken. If none
                                     ' passes, the event stays unscheduled and the teacher and room
@@ -512,10 +513,10 @@ Partial Public Class ThongKes
 
                                         'Kiểm tra thứ tiết giáo viên
                                         'Chưa đăng ký thứ tiết thì xếp tuỳ ý
-                                        If liThamSoGiaoVienUuTiens.ContainsKey(capThuTiet.ID_cb) Then
+                                        If liGvUuTiens.ContainsKey(capThuTiet.ID_cb) OrElse liThamSoGiaoVienUuTiens.ContainsKey(capThuTiet.ID_cb) Then
                                             'Lấy tham số thứ tiết giáo viên: GV Bận + Ưu tiên
                                             Dim liGvThamSo = New List(Of ThamSoHocThuatThoiKhoaBieus.CapThuTiet)
-                                            liGvThamSo = liThamSoGiaoVienUuTiens(capThuTiet.ID_cb)
+                                            liGvThamSo = If(liGvUuTiens.ContainsKey(capThuTiet.ID_cb), liGvUuTiens(capThuTiet.ID_cb), liThamSoGiaoVienUuTiens(capThuTiet.ID_cb))
 
                                             'Giáo viên đăng ký ưu tiên - kiểm tra thứ tiết
                                             If liGvThamSo.Where(Function(x) (x.Thu = rowSuKien("Thu") AndAlso x.Tiet = rowSuKien("Tiet"))).Count = 0 Then
@@ -609,6 +610,14 @@ Partial Public Class ThongKes
 
                                     End If
 
+                                    ' A 36-character ID_cb is taken as an assigned teacher. Rooms
+                                    ' are refused when that teacher already has a clash at the
+                                    ' event's slot.
+                                    If rowSuKien("ID_cb").ToString.Length = 36 And IsNumeric(rowSuKien("Thu")) And IsNumeric(rowSuKien("Tiet")) AndAlso (rowSuKien("Thu") >= 0 And rowSuKien("Tiet") >= 0 AndAlso isTrungGiaoVien(rowSuKien("ID_cb"), rowSuKien, rowSuKien("Thu"), rowSuKien("Tiet"))) Then
+                                        'Trùng giảng viên => bỏ qua
+                                        Continue For
+                                    End If
+
                                     'Thêm phòng được xếp vào kế hoạch lớp
                                     If liThamSoLopPhongs.ContainsKey(rowSuKien("ID_lop_tc")) Then
                                         ' This list is the one held in liThamSoLopPhongs, so
@@ -618,14 +627,6 @@ Partial Public Class ThongKes
                                         If Not liLopPhongs.Contains(capThuTiet) Then
                                             liLopPhongs.Add(capThuTiet)
                                         End If
-                                    End If
-
-                                    ' A 36-character ID_cb is taken as an assigned teacher. Rooms
-                                    ' are refused when that teacher already has a clash at the
-                                    ' event's slot.
-                                    If rowSuKien("ID_cb").ToString.Length = 36 And IsNumeric(rowSuKien("Thu")) And IsNumeric(rowSuKien("Tiet")) AndAlso (rowSuKien("Thu") >= 0 And rowSuKien("Tiet") >= 0 AndAlso isTrungGiaoVien(rowSuKien("ID_cb"), rowSuKien, rowSuKien("Thu"), rowSuKien("Tiet"))) Then
-                                        'Trùng giảng viên => bỏ qua
-                                        Continue For
                                     End If
 
                                     'Xếp phòng học vào sự kiện
