@@ -192,14 +192,14 @@ Partial Public Class ThongKes
                 'tham so giao vien theo giai doan
                 Dim dicGvUuTienGiaiDoanThuTiet As New Dictionary(Of String, List(Of ThamSoHocThuatThoiKhoaBieus.CapThuTiet))
                 ' Each teacher with blocked rows outside a period gets that week's combined
-                ' slots. These are their period-bound blocked slots plus their priority rows
+                ' slots. These are their period-bound blocked slots plus their blocked rows
                 ' valid this week, and they are read at 312.
                 Dim dtGiaoVienGiaiDoan As DataTable = SelectToTable(mdtGvBan, "isGiai_doan = 'False'")
                 Dim dtIdGiaoVienGiaiDoan As DataTable = dtGiaoVienGiaiDoan.DefaultView.ToTable(True, "ID_cb")
                 For Each dr As DataRow In dtIdGiaoVienGiaiDoan.Rows
                     Dim lsThuTiet As New List(Of ThamSoHocThuatThoiKhoaBieus.CapThuTiet)
                     If dicGvBanThuTiet.ContainsKey(dr("ID_cb")) Then lsThuTiet.AddRange(dicGvBanThuTiet(dr("ID_cb")))
-                    Dim drGVUT As DataRow() = mdtGvUuTien.Select("ID_cb = '" & dr("ID_cb") & "' AND (isGiai_doan = 'False' OR (Tu_ngay <= #" & minDay.ToString("MM-dd-yyyy") & "# AND #" & minDay.ToString("MM-dd-yyyy") & "# <= Den_ngay))")
+                    Dim drGVUT As DataRow() = mdtGvBan.Select("ID_cb = '" & dr("ID_cb") & "' AND (isGiai_doan = 'False' OR (Tu_ngay <= #" & minDay.ToString("MM-dd-yyyy") & "# AND #" & minDay.ToString("MM-dd-yyyy") & "# <= Den_ngay))")
                     If drGVUT.Length > 0 Then
                         MapGvCapThuTiet(lsThuTiet, drGVUT)
                     End If
@@ -269,10 +269,10 @@ Partial Public Class ThongKes
                                 ' teacher and room steps below still run for it.
                                 For Each obj In lsThuTiet
                                     'ca hoc
-                                    If Not CInt(drSuKien("Ca_hoc").ToString) = -1 AndAlso obj.Ca = CInt(drSuKien("Ca_hoc").ToString) Then Continue For
+                                    If Not CInt(drSuKien("Ca_hoc").ToString) = -1 AndAlso obj.Ca <> CInt(drSuKien("Ca_hoc").ToString) Then Continue For
 
                                     'thu tiet da xep cho lop mon
-                                    If lsThuTietDaXep1.Contains(obj) Then Continue For
+                                    If lsThuTietDaXep1.Any(Function(x) x.Thu = obj.Thu AndAlso x.Tiet >= obj.Tiet AndAlso x.Tiet < obj.Tiet + drSuKien("So_tiet")) Then Continue For
                                     ' Not applies only to isActive, so evening slots (Ca 2)
                                     ' are dropped only when the evening flag is inactive and
                                     ' its value is 0.
@@ -302,7 +302,7 @@ Partial Public Class ThongKes
                                         Dim SoTietDaChunMonNay As Integer
                                         ' SUM over no matching rows returns DBNull, which is
                                         ' counted as 0.
-                                        Dim objTongMon As Object = dtSuKienLopMon.Compute("SUM(So_tiet)", "isDa_xep_lich = 'True'")
+                                        Dim objTongMon As Object = dtSuKienLopMon.Compute("SUM(So_tiet)", "isDa_xep_lich = 'True' AND Thu = " & obj.Thu)
                                         SoTietDaChunMonNay = If(IsDBNull(objTongMon), 0, Convert.ToInt32(objTongMon))
                                         If SoTietDaChunMonNay + drSuKien("So_tiet") > mobjThamSoKhacs.SoTietHocToiDaMonTrongNgay.Gia_tri Then
                                             Continue For
@@ -311,7 +311,7 @@ Partial Public Class ThongKes
 
                                     If (mobjThamSoKhacs.SoTietHocToiDaTrongNgay.isActive And mobjThamSoKhacs.SoTietHocToiDaTrongNgay.Gia_tri > 0) Then
                                         Dim SoTietDaChunTrongNgay As Integer
-                                        Dim objTongLop As Object = dtSuKienLop.Compute("SUM(So_tiet)", "isDa_xep_lich = 'True'")
+                                        Dim objTongLop As Object = dtSuKienLop.Compute("SUM(So_tiet)", "isDa_xep_lich = 'True' AND Thu = " & obj.Thu)
                                         SoTietDaChunTrongNgay = If(IsDBNull(objTongLop), 0, Convert.ToInt32(objTongLop))
                                         If SoTietDaChunTrongNgay + drSuKien("So_tiet") > mobjThamSoKhacs.SoTietHocToiDaTrongNgay.Gia_tri Then
                                             Continue For
@@ -338,6 +338,7 @@ Partial Public Class ThongKes
                                     MapLich(mdtSuKienDaXep, drSuKien("ID_su_kien"), obj)
 
                                     MapLich(dtSuKien, drSuKien("ID_su_kien"), obj)
+                                    AddThuTietDaXep(lsThuTietDaXep1, obj.Thu, obj.Tiet, drSuKien("So_tiet"))
 
                                     Exit For
                                 Next
@@ -367,9 +368,9 @@ Partial Public Class ThongKes
                                         End If
 
                                         'giao vien uu tien
-                                        If dicGvUuTienThuTiet.ContainsKey(obj.ID_cb) Then
+                                        If dicGvUuTienGiaiDoanThuTiet1.ContainsKey(obj.ID_cb) OrElse dicGvUuTienThuTiet.ContainsKey(obj.ID_cb) Then
                                             Dim lsThuTietUuTien As New List(Of ThamSoHocThuatThoiKhoaBieus.CapThuTiet)
-                                            lsThuTietUuTien = dicGvUuTienThuTiet.Item(obj.ID_cb)
+                                            lsThuTietUuTien = If(dicGvUuTienGiaiDoanThuTiet1.ContainsKey(obj.ID_cb), dicGvUuTienGiaiDoanThuTiet1.Item(obj.ID_cb), dicGvUuTienThuTiet.Item(obj.ID_cb))
                                             If lsThuTietUuTien.Where(Function(x) x.Thu = drSuKien("Thu") AndAlso x.Tiet = drSuKien("Tiet")).Count = 0 Then Continue For
                                         End If
 
@@ -434,14 +435,14 @@ Partial Public Class ThongKes
                                         End If
                                     End If
 
+                                    If drSuKien("ID_cb").ToString.Length = 36 And IsNumeric(drSuKien("Thu")) And IsNumeric(drSuKien("Tiet")) AndAlso
+                                            ((drSuKien("Thu") >= 0 And drSuKien("Tiet") >= 0) AndAlso isTrungGiaoVien(drSuKien("ID_cb"), drSuKien, drSuKien("Thu"), drSuKien("Tiet"))) Then Continue For
+
                                     'add to danh sach phong cua lop
                                     If dicLopPhong.ContainsKey(drSuKien("ID_lop_tc")) Then
                                         Dim lsPhongLop As List(Of ThamSoHocThuatThoiKhoaBieus.PhongHocCoSoAll) = dicLopPhong.Item(drSuKien("ID_lop_tc"))
                                         If Not lsPhongLop.Contains(obj) Then lsPhongLop.Add(obj)
                                     End If
-
-                                    If drSuKien("ID_cb").ToString.Length = 36 And IsNumeric(drSuKien("Thu")) And IsNumeric(drSuKien("Tiet")) AndAlso
-                                            ((drSuKien("Thu") >= 0 And drSuKien("Tiet") >= 0) AndAlso isTrungGiaoVien(drSuKien("ID_cb"), drSuKien, drSuKien("Thu"), drSuKien("Tiet"))) Then Continue For
 
                                     MapPhongHoc(dtSuKienLopMon, drSuKien("ID_su_kien"), obj.ID_phong)
                                     MapPhongHoc(dtSuKienLop, drSuKien("ID_su_kien"), obj.ID_phong)
