@@ -35,7 +35,7 @@ Partial Public Class ThongKes
             Return False
 
         Catch ex As Exception
-            Return False
+            Return True
         End Try
     End Function
 
@@ -49,7 +49,7 @@ Partial Public Class ThongKes
             Return False
 
         Catch ex As Exception
-            Return False
+            Return True
         End Try
     End Function
 
@@ -64,7 +64,7 @@ Partial Public Class ThongKes
             Return False
 
         Catch ex As Exception
-            Return False
+            Return True
         End Try
     End Function
 
