@@ -85,6 +85,7 @@ Partial Public Class ThongKes
         ' turns a missing campus or capacity into 0 rather than letting CInt fail on DBNull.
         If mobjThamSoKhacs.isXepPhongHoc.isActive And mobjThamSoKhacs.isXepPhongHoc.Gia_tri = 1 Then
             Dim dtCoSo As DataTable = Connect.SelectTable("SELECT ID_phong, ISNULL(ID_co_so,0) AS ID_co_so, ISNULL(Suc_chua,0) AS Suc_chua FROM dbo.dmPhongHoc WHERE Khong_XepLichHoc = 0", False, 300)
+            mliPhongHoc.Clear()
             For Each dataRow As DataRow In dtCoSo.Rows
                 Dim objPhongHocCoSoAll As New ThamSoHocThuatThoiKhoaBieus.PhongHocCoSoAll
                 objPhongHocCoSoAll.ID_co_so = CInt(dataRow("ID_co_so"))
