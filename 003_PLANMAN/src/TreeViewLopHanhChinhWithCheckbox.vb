@@ -45,7 +45,7 @@ Public Class TreeViewLopHanhChinhWithCheckbox
                     mNien_khoa = dtLop.Rows(i)("Nien_khoa").ToString
                     mID_khoa = CInt(dtLop.Rows(i)("ID_khoa").ToString)
                     mID_lop_list &= dtLop.Rows(i)("ID_lop").ToString & ","
-                    If InStr(mID_dt_list, dtLop.Rows(i)("ID_dt").ToString & ",") <= 0 Then
+                    If InStr("," & mID_dt_list, "," & dtLop.Rows(i)("ID_dt").ToString & ",") <= 0 Then
                         mID_dt_list &= dtLop.Rows(i)("ID_dt").ToString & ","
                     End If
                 End If
