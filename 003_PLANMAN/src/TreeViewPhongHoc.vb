@@ -68,7 +68,7 @@ Public Class TreeViewPhongHoc
             sSQL &= "dbo.dmLoaiPhong e ON e.ID_loai_phong = a.ID_loai_phong LEFT JOIN  " & vbNewLine
             sSQL &= "dbo.dmHinhThucThi f ON f.ID_hinh_thuc = a.ID_hinh_thuc " & vbNewLine
             sSQL &= "WHERE 1=1 " & vbNewLine
-            sSQL &= "ORDER BY b.Ten_co_so, d.Ten_nha, c.Ten_tang, a.So_phong"
+            sSQL &= "ORDER BY b.Ten_co_so, a.ID_co_so, d.Ten_nha, a.ID_nha, c.Ten_tang, a.ID_tang, a.So_phong"
             mdtPhongHoc = Connect.SelectTable(sSQL)
             Dim AutoList As New AutoCompleteStringCollection
             For i As Integer = 0 To mdtPhongHoc.Rows.Count - 1 Step 1
@@ -133,7 +133,7 @@ Public Class TreeViewPhongHoc
                 Dim hienThiTang As String = ""
                 ' A floor name containing this text is shown as is; otherwise the label is built
                 ' from Ma_tang.
-                If objit("Ten_tang").ToString().ToUpper().Contains("TẨNG") Then
+                If objit("Ten_tang").ToString().ToUpper().Contains("TẦNG") Then
                     hienThiTang = objit("Ten_tang").ToString()
                 Else
                     hienThiTang = String.Format("Tầng: {0}", objit("Ma_tang").ToString())
