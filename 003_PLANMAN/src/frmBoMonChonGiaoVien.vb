@@ -74,6 +74,7 @@ Public Class frmBoMonChonGiaoVien
             ' loader becomes True only after the grid is bound.
             loader = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
