@@ -50,18 +50,17 @@ Public Class frmBoMon_GiaoVien_TheoMonHoc
             grcDanhSachChon.DataSource = dtList.DefaultView
             grcDanhSach.DataSource = dtchon.DefaultView
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
     Private Sub btnThemMon_Click(sender As Object, e As EventArgs) Handles btnThemMon.Click
         Try
             Dim dr As Object = grvDanhSachChon.GetFocusedDataRow
-            ' With no focused row, ID_mon stays 0 and is still inserted.
+            ' With no focused row, nothing is inserted.
             Dim ID_mon As Integer = 0
-            If Not dr Is Nothing Then
-                ID_mon = dr("ID_mon")
-            End If
+            If dr Is Nothing Then Exit Sub
+            ID_mon = dr("ID_mon")
             If chkAll.Checked Then
                 ' Cross-department assignments are stored with ID_bm 0.
                 Dim SQL As String = "INSERT INTO PLAN_GiaoVienMonDay (ID_cb,ID_mon,ID_bm) VALUES (" & SqlText(mID_cb) & "," & ID_mon & "," & 0 & ")"
@@ -72,7 +71,7 @@ Public Class frmBoMon_GiaoVien_TheoMonHoc
             End If
             Call Load_Grid()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -80,14 +79,15 @@ Public Class frmBoMon_GiaoVien_TheoMonHoc
         Try
             Dim dr As Object = grvDanhSach.GetFocusedDataRow
             Dim ID_mon As Integer = 0
-            ' With no focused row this throws, and the catch leaves everything unchanged.
+            ' With no focused row nothing is deleted.
+            If dr Is Nothing Then Exit Sub
             ID_mon = dr("ID_mon")
             ' Removes the subject under every ID_bm, not only this department.
             Dim SQL As String = "DELETE PLAN_GiaoVienMonDay WHERE ID_CB=" & SqlText(mID_cb) & " AND ID_mon=" & ID_mon
             clsDM.Execute(SQL)
             Call Load_Grid()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
