@@ -29,7 +29,7 @@ B.Ly_thuyet, B.Thuc_hanh, B.Bai_tap, B.Tu_hoc, b.Kiem_tra, b.Huong_dan_hoc_tap
 FROM dbo.PLAN_ChuongTrinhDaoTao a 
 JOIN dbo.PLAN_ChuongTrinhDaoTaoChiTiet b ON a.ID_dt = B.ID_dt 
 JOIN dbo.dmMonHoc c ON c.ID_mon = B.ID_mon 
-WHERE b.Ky_thu <> DBO.Get_KyThuByHocKyNamHoc({4},{5},a.Nien_khoa_ctdt) AND (a.ID_he = {0} OR {0} = 0) AND (a.ID_khoa = {1} OR {1} = 0) AND (a.Khoa_hoc = {2} OR {2} = 0) AND (a.ID_chuyen_nganh = {3} OR {3} = 0)
+WHERE b.Ky_thu <> DBO.Get_KyThuByHocKyNamHoc({4},N'{5}',a.Nien_khoa_ctdt) AND (a.ID_he = {0} OR {0} = 0) AND (a.ID_khoa = {1} OR {1} = 0) AND (a.Khoa_hoc = {2} OR {2} = 0) AND (a.ID_chuyen_nganh = {3} OR {3} = 0)
  AND b.ID_mon NOT IN (SELECT ID_mon FROM PLAN_MonNgoaiKeHoach WHERE Ky_dang_ky = {6}) ORDER BY Van_dau, Ten_mon ", _
                                            mID_he, mID_khoa, mKhoa_hoc, mID_chuyen_nganh, mHoc_ky, mNam_hoc, mKy_dang_ky)
         Dim dt As DataTable = Connect.SelectTable(sSQL, False, CacheConnect.CacheExpiryTime.FiveMinutes)
