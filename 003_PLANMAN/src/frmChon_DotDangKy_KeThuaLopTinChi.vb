@@ -369,7 +369,7 @@ SELECT " & ID_lop_tc_new & ",Thu,Tiet,ID_phong,So_tiet,0,ID_cb,Loai_tiet,0,0,Ca_
  	  PLAN_ChuongTrinhDaoTaoRangBuoc ctdtrb On mh.ID_mon = ctdtrb.ID_mon RIGHT OUTER JOIN
  		(SELECT ID_mon,ID_dt,Ky_thu,Nhom_tu_chon,Tu_chon,So_hoc_trinh FROM PLAN_ChuongTrinhDaoTaoChiTiet 
  		UNION SELECT a.ID_mon_tuong_duong1 ID_mon,ID_dt,Ky_thu,Nhom_tu_chon,Tu_chon,So_hoc_trinh FROM dmMonHocTuongDuong a INNER JOIN PLAN_ChuongTrinhDaoTaoChiTiet b ON a.ID_mon1=b.ID_mon 
- 		UNION SELECT a.ID_mon_tuong_duong2 ID_mon,ID_dt,Ky_thu,Nhom_tu_chon,Tu_chon,So_hoc_trinh FROM dmMonHocTuongDuong a INNER JOIN PLAN_ChuongTrinhDaoTaoChiTiet b ON a.ID_mon1=b.ID_mon) ctdtct ON ctdtrb.ID_dt = ctdtct.ID_dt And ctdtrb.ID_mon = ctdtct.ID_mon LEFT JOIN 
+ 		UNION SELECT a.ID_mon_tuong_duong2 ID_mon,ID_dt,Ky_thu,Nhom_tu_chon,Tu_chon,So_hoc_trinh FROM dmMonHocTuongDuong a INNER JOIN PLAN_ChuongTrinhDaoTaoChiTiet b ON a.ID_mon2=b.ID_mon) ctdtct ON ctdtrb.ID_dt = ctdtct.ID_dt And ctdtrb.ID_mon = ctdtct.ID_mon LEFT JOIN 
  dmLoaiRangBuoc lrb ON ctdtrb.Loai_rang_buoc=lrb.Loai_rang_buoc LEFT JOIN 
  dmMonHoc mhrb ON mhrb.id_mon=ctdtrb.id_mon_rb
  ) d ON d.ID_mon=a.ID_mon AND d.ID_dt = a.ID_dt
@@ -599,7 +599,7 @@ WHERE c.ID_sv IN (SELECT ID_sv FROM dbo.STU_DanhSachLopTinChi WHERE ID_lop_tc IN
  Join dbo.STU_Lop b On a.ID_lop = b.ID_lop 
  JOIN (SELECT ID_mon,ID_dt,Ky_thu,Nhom_tu_chon,Tu_chon,So_hoc_trinh FROM PLAN_ChuongTrinhDaoTaoChiTiet 
  UNION SELECT a.ID_mon_tuong_duong1 ID_mon, ID_dt, Ky_thu, Nhom_tu_chon, Tu_chon, So_hoc_trinh FROM dmMonHocTuongDuong a INNER JOIN PLAN_ChuongTrinhDaoTaoChiTiet b ON a.ID_mon1=b.ID_mon  
- UNION SELECT a.ID_mon_tuong_duong2 ID_mon,ID_dt,Ky_thu,Nhom_tu_chon,Tu_chon,So_hoc_trinh FROM dmMonHocTuongDuong a INNER JOIN PLAN_ChuongTrinhDaoTaoChiTiet b ON a.ID_mon1=b.ID_mon) 
+ UNION SELECT a.ID_mon_tuong_duong2 ID_mon,ID_dt,Ky_thu,Nhom_tu_chon,Tu_chon,So_hoc_trinh FROM dmMonHocTuongDuong a INNER JOIN PLAN_ChuongTrinhDaoTaoChiTiet b ON a.ID_mon2=b.ID_mon) 
  ctdtct ON b.ID_dt = ctdtct.ID_dt 
  WHERE ctdtct.ID_mon = " & ID_mon & " And a.ID_sv = '" & Replace(ID_sv, "'", "''") & "'"
 
