@@ -65,11 +65,12 @@ Public Class frmDangKyTuDong
 
     Private Sub btnExcel_Click(sender As Object, e As EventArgs) Handles btnExcel.Click
         Try
-            ' Takes the bound table including the user's Chon ticks. DoWork copies it before
-            ' filtering.
-            dt = grcDanhSachLop.DataSource
             ' Prevents a second run while one is in progress.
             If Not BackgroundWorker.IsBusy Then
+                ' Takes the bound table including the user's Chon ticks. DoWork copies it before
+                ' filtering.
+                dt = grcDanhSachLop.DataSource
+                dtLyDo = dtLyDo.Clone()
                 BackgroundWorker.RunWorkerAsync()
                 btnHuy.Enabled = True
                 btnExcel.Enabled = False
@@ -132,7 +133,8 @@ Public Class frmDangKyTuDong
     End Function
 
     ''' <summary>
-    ''' True when the student already has a row for this section.
+    ''' True when the student already has a live row for this section's subject in its
+    ''' registration period, whichever section it is.
     ''' </summary>
     Private Function IsExisted(ID_sv As String, ID_lop_tc As Integer) As Boolean
         Dim pas(1) As SqlClient.SqlParameter
@@ -209,11 +211,11 @@ Public Class frmDangKyTuDong
                                 End If
                             End If
                             Dim j As Integer = dtGoiY.Rows.IndexOf(dr)
-                            ' Cancellation is checked once per student and section. Exit For
-                            ' leaves only the loop over this student's sections.
+                            ' Cancellation is checked once per student and section. Return
+                            ' ends the whole run.
                             If worker.CancellationPending Then
                                 e.Cancel = True
-                                Exit For
+                                Return
                             Else
                                 ' Position in the run, e.g. i=1, student 3, section 2 with 30
                                 ' students and 5 sections gives 1*150 + 3*5 + 2 = 167, which is
@@ -222,8 +224,8 @@ Public Class frmDangKyTuDong
                                 Dim percentage As Integer = CInt(value * 100 / TotalSinhVien)
                                 System.Threading.Thread.Sleep(0)
                                 worker.ReportProgress(percentage)
-                                ' Zero means no clash-free section was found. Exit For skips this
-                                ' student's remaining suggested sections.
+                                ' Zero means no clash-free section was found. Continue For moves on
+                                ' to this student's next suggested section.
                                 If ID_lop_tc = 0 Then
                                     'Không xác định được lớp đăng ký
                                     Dim drNew As DataRow = dtLyDo.NewRow
@@ -235,7 +237,7 @@ Public Class frmDangKyTuDong
                                     drNew("Ly_do") = "Không tìm được lớp."
                                     drNew("Thoi_diem") = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")
                                     dtLyDo.Rows.Add(drNew)
-                                    Exit For
+                                    Continue For
                                 End If
 
                                 ' Checks run in this order: existing enrolment, then timetable
