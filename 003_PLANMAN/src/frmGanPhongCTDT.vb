@@ -152,6 +152,7 @@ Public Class frmGanPhongCTDT
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub grvHocPhan_CellMerge(sender As Object, e As CellMergeEventArgs) Handles grvHocPhan.CellMerge
