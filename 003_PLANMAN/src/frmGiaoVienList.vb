@@ -176,7 +176,7 @@ Public Class frmGiaoVienList
             Next
             Thongbao("Cập nhật thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -389,9 +389,8 @@ Public Class frmGiaoVienList
                         bll1.Insert_GiangVienSSO(pms)
                         Dim pms2 = New ESS.Objects.BoMonGiangVien
                         pms2.ID_bm = f.cmbBoMon.SelectedValue
-                        ' Read right after the insert so that the new lecturer is included when
-                        ' the department link is built.
-                        pms2.ID_cb = bll1.GetMaxID_GiangVien
+                        ' The department link uses the SSO id given to the new lecturer.
+                        pms2.ID_cb = pms.ID_cb
                         Dim bll2 = New ESS.Bussines.BoMonGiangVIen_BLL
                         bll2.Insert_BoMonGiangVien(pms2)
                         Thongbao("Đã cập nhật thành công !", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
@@ -484,9 +483,9 @@ Public Class frmGiaoVienList
                 pms.ID_bo_mon = rowgv("ID_bm")
             End If
 
-            ' Only phone values that IsNumeric accepts are carried over. Anything else leaves
+            ' Any non-empty phone value is carried over. A null or empty value leaves
             ' Dien_thoai unset for the form.
-            If IsNumeric(rowgv("Dien_thoai").ToString) = True Then
+            If String.IsNullOrEmpty(rowgv("Dien_thoai").ToString) = False Then
                 pms.Dien_thoai = rowgv("Dien_thoai").ToString
             End If
 
@@ -530,8 +529,8 @@ Public Class frmGiaoVienList
     Private Sub XoaGv()
         Try
 
-            ' Read before the confirmation. With no focused data row this throws, and the empty
-            ' Catch ends the delete without a message.
+            ' Read before the confirmation. With no focused data row this throws, and the
+            ' Catch ends the delete and shows the error.
             Dim ID_cb As String = grvDanhSachGiaoVien.GetFocusedDataRow("ID_cb")
             Dim bll = New ESS.Bussines.GiangVien_BLL
 
@@ -541,7 +540,7 @@ Public Class frmGiaoVienList
                 Load()
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
