@@ -33,8 +33,9 @@ Public Class frmGiayBaoGiangDay
     End Sub
 
     Private Sub frmGiayBaoGiangDay_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim b As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        Using b As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     ''' <summary>
@@ -109,10 +110,11 @@ Public Class frmGiayBaoGiangDay
 
     Private Sub LoadGiaoBaoKeHoachGiangDay(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String)
         mclsKHM = New ESS.Bussines.KeHoachMon_BLL(Hoc_ky, Nam_hoc, "0")
-        ' This binds a new DefaultView with no RowFilter, so earlier combo filters are dropped
-        ' until one of those combos changes again.
+        ' This binds a new DefaultView with no RowFilter, so the combo filters are applied to it
+        ' again.
         fg.DataSource = mclsKHM.GiayBaoKeHoachGiangDayBoMon.DefaultView
         Call FormatFlexGridGiayBao()
+        Call cmbID_he_SelectedIndexChanged(Nothing, EventArgs.Empty)
     End Sub
 
     Private Sub LoadComboBox()
@@ -155,9 +157,9 @@ Public Class frmGiayBaoGiangDay
     Private Sub InGiayBaoGiangDayBoMon()
         Try
             Dim objForm As New frmReportView
-            ' The report gets the view's whole Table, so the combo filters do not narrow the
+            ' The report gets only the view's filtered rows, so the combo filters narrow the
             ' printed rows.
-            Dim mdt As DataTable = fg.DataSource.Table
+            Dim mdt As DataTable = CType(fg.DataSource, DataView).ToTable()
             Dim mstrTitle As String = "GIẤY BÁO KẾ HOẠCH GIẢNG DẠY HỌC KỲ " + (cmbHoc_ky.SelectedIndex + 1).ToString + " NĂM HỌC " + cmbNam_hoc.Text
             Dim mstrBanGiuHong As String
             ' With no department chosen, the recipient line is left as a dotted blank.
