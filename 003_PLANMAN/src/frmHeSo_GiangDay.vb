@@ -148,7 +148,7 @@ Public Class frmHeSo_GiangDay
 
             End If
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Function ValidateForm() As Boolean
@@ -161,7 +161,7 @@ Public Class frmHeSo_GiangDay
             txtTu_SV.Focus()
             re = False
 
-        ElseIf Not IsNumeric(txtTu_SV.Text.Trim) Then
+        ElseIf Not Integer.TryParse(txtTu_SV.Text.Trim, Nothing) Then
             ErrorProvider1.SetError(txtTu_SV, "Từ sinh viên phải là số")
             txtTu_SV.Focus()
             re = False
@@ -177,7 +177,7 @@ Public Class frmHeSo_GiangDay
             txtDen_SV.Focus()
             re = False
 
-        ElseIf Not IsNumeric(txtDen_SV.Text.Trim) Then
+        ElseIf Not Integer.TryParse(txtDen_SV.Text.Trim, Nothing) Then
             ErrorProvider1.SetError(txtDen_SV, "Đến sinh viên phải là số")
             txtDen_SV.Focus()
             re = False
@@ -235,7 +235,7 @@ Public Class frmHeSo_GiangDay
             End If
 
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -261,8 +261,9 @@ Public Class frmHeSo_GiangDay
     End Sub
 
     Private Sub frmHeSo_GiangDay_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim linearBrush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(linearBrush, 0, 0, Me.Width, Me.Height)
+        Using linearBrush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(linearBrush, 0, 0, Me.Width, Me.Height)
+        End Using
 
     End Sub
 
