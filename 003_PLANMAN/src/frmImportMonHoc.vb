@@ -19,6 +19,7 @@ Public Class frmImportMonHoc
         End With
         If (dlgOpenFile.ShowDialog() = Windows.Forms.DialogResult.OK) Then
             Me.Cursor = Cursors.WaitCursor
+            Try
             xlsFileName = dlgOpenFile.FileName
             workbook.LoadFromFile(xlsFileName)
             ' Clearing the list stops sheet names from a previously opened file from being
@@ -28,7 +29,11 @@ Public Class frmImportMonHoc
             For j = 0 To workbook.Worksheets.Count - 1
                 cmbChonFile.Items.Add(workbook.Worksheets.Item(j).Name)
             Next
+            Catch ex As Exception
+                Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Finally
             Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
 
@@ -37,8 +42,8 @@ Public Class frmImportMonHoc
             Me.Cursor = Cursors.WaitCursor
             If xlsFileName.Trim <> "" Then
                 Try
-                    ' dt is reset first. If the export throws, the swallowed exception leaves dt
-                    ' empty and the import then processes no rows.
+                    ' dt is reset first. If the export throws, dt stays empty and the error
+                    ' message is shown to the user.
                     dt = New DataTable
                     Dim s As Worksheet
                     ' The combo holds the sheet names read in btnImport_Click, so the selected
@@ -51,6 +56,7 @@ Public Class frmImportMonHoc
                         Thongbao(Check_file_excel, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     End If
                 Catch ex As Exception
+                    Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End Try
             End If
             Me.Cursor = Cursors.Default
@@ -81,9 +87,9 @@ Public Class frmImportMonHoc
                 Try
                     If Not String.IsNullOrEmpty(dr("Ky_hieu").ToString()) Then
                         ' Zero matches inserts a new subject, one match updates it, and two or
-                        ' more mark the row as an error. dtmh is read once before the loop, so
-                        ' subjects inserted here are not added to it and a Ky_hieu repeated later
-                        ' in the sheet again finds no match.
+                        ' more mark the row as an error. dtmh is read once before the loop, and
+                        ' subjects inserted here are added to it so a Ky_hieu repeated later
+                        ' in the sheet updates that subject.
                         Dim drArr = dtmh.Select("Ky_hieu = '" & FilterText(dr("Ky_hieu").ToString()) & "'")
                         Dim objESSMonHoc As New ESSMonHoc
                         If drArr.Length = 0 Then
@@ -123,6 +129,7 @@ Public Class frmImportMonHoc
                                 If hinhThucThiKhac.Length = 1 Then objESSMonHoc.ID_hinh_thuc_thi_khac = CInt(hinhThucThiKhac(0).Item("ID_hinh_thuc"))
                             End If
                             objMonHoc_bll.ThemMoi_ESSMonHoc_TinhChatMon(objESSMonHoc)
+                            dtmh.Merge(ESSConnect.Connect.SelectTable("SELECT ID_mon, Ky_hieu, Ten_mon FROM dbo.dmMonHoc WHERE Ky_hieu = @Ky_hieu", {New SqlClient.SqlParameter("@Ky_hieu", objESSMonHoc.Ky_hieu)}))
                         ElseIf drArr.Length = 1 Then
                             ' Each field is a separate Execute call. If a later one throws, the
                             ' earlier updates for this row have already been issued, yet the row
