@@ -50,6 +50,7 @@ Public Class frmKeHoachMonChiTietChonMon
                            gBgColor2, _
                            90S)
         e.Graphics.FillRectangle(gBrush, 0, 0, Me.Width, Me.Height)
+        gBrush.Dispose()
     End Sub
 
     Private Sub frmKeHoachMonChiTietChonMon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
