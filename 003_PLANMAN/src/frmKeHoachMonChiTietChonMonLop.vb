@@ -365,9 +365,11 @@ Public Class frmKeHoachMonChiTietChonMonLop
                     col.Visible = CBool(rowCheck(0)("isActive"))
                 End If
                 If mliColNotEdit.Contains(col.FieldName.ToString) Or col.FieldName.Contains("T.") Then
-                    ' AllowEdit is only ever set to False here, never back to True. A column
-                    ' unlocked in the settings stays read-only until the form is reopened.
+                    ' AllowEdit is set to False for locked columns, and back to True for columns
+                    ' whose settings row marks them editable.
                     col.OptionsColumn.AllowEdit = False
+                ElseIf rowCheck.Length > 0 Then
+                    col.OptionsColumn.AllowEdit = True
                 End If
             Next
             For Each col As DevExpress.XtraGrid.Columns.GridColumn In grvViewMonTrongKy.Columns
@@ -378,6 +380,8 @@ Public Class frmKeHoachMonChiTietChonMonLop
                 End If
                 If mliColNotEdit.Contains(col.FieldName.ToString) Or col.FieldName.Contains("T.") Then
                     col.OptionsColumn.AllowEdit = False
+                ElseIf rowCheck.Length > 0 Then
+                    col.OptionsColumn.AllowEdit = True
                 End If
             Next
         Catch ex As Exception
@@ -442,7 +446,7 @@ Public Class frmKeHoachMonChiTietChonMonLop
     End Sub
     ''' <summary>
     ''' Same sync as cmdSave_Click but with no message. There is no Await inside, so it runs
-    ''' synchronously, and any error is swallowed without notice.
+    ''' synchronously, and any error is shown in a message.
     ''' </summary>
     Private Async Function XuLyDanhSachMon() As Task
         Try
@@ -551,7 +555,7 @@ Public Class frmKeHoachMonChiTietChonMonLop
             Next
             If Not mOK Then mOK = True
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Function
 End Class
