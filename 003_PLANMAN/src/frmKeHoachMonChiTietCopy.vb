@@ -47,7 +47,7 @@ Public Class frmKeHoachMonChiTietCopy
             Thongbao("Bạn phải chọn từ lớp, đến lớp để sao chép !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             cmbID_lop1.Focus()
             bReturn = False
-        ElseIf cmbID_lop1.SelectedValue.ToString = GetSelectedValue(cmbLopList) Then
+        ElseIf Array.Exists(GetSelectedValue(cmbLopList).Split(","c), Function(s As String) s.Trim() = cmbID_lop1.SelectedValue.ToString) Then
             Thongbao("Bạn phải chọn 2 lớp khác nhau để sao chép !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             cmbID_lop1.Focus()
             bReturn = False
