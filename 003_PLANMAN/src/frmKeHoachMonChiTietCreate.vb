@@ -11,12 +11,14 @@ Public Class frmKeHoachMonChiTietCreate
         Dim kehoachlop As New KeHoachLop_BLL
         tb = kehoachlop.Load_KeHoachNam_List()
         If tb.Rows.Count = 0 Then
-            With tb.NewRow()
+            Dim r As DataRow = tb.NewRow()
+            With r
                 .Item("ID_kh") = 0
                 .Item("Nam_hoc") = "Chưa có kế hoạch năm nào được tạo"
                 .Item("Tu_ngay") = String.Empty
                 .Item("Den_ngay") = String.Empty
             End With
+            tb.Rows.Add(r)
         End If
         With Me.luNamHoc
             .Properties.DataSource = tb
@@ -30,6 +32,7 @@ Public Class frmKeHoachMonChiTietCreate
         ' across the whole form.
         Dim Br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(Br, 0, 0, Me.Width, Me.Height)
+        Br.Dispose()
     End Sub
     Private Sub cmdCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreate.Click
         If ValidDate() Then
@@ -59,6 +62,8 @@ Public Class frmKeHoachMonChiTietCreate
 
         Catch ex As Exception
             Throw ex
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 #End Region
