@@ -5,6 +5,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
     Inherits Form
 
     Private Sub btnImportExcel_Click(sender As Object, e As EventArgs) Handles btnImportExcel.Click
+        Dim Frm As frmImport = Nothing
         Try
             If MessageBox.Show("Thao tác này sẽ xóa dữ liệu tiến độ đã xếp rồi của lớp có trong file excel. Bạn hãy xác nhận thao tác này! Nhấn Yes để xác nhận", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                 Exit Sub
@@ -19,7 +20,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 Thongbao("Năm học không hợp lệ", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
             End If
-            Dim Frm = New frmImport
+            Frm = New frmImport
             Frm.StartPosition = FormStartPosition.CenterScreen
             Frm.ShowDialog()
             If Frm.Tag Then
@@ -70,7 +71,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                             dtPhan_lop.Rows(i)("Ten_lop") = "104181"
                         End If
 
-                        Dim dr() As DataRow = dt.Select("Ten_lop = '" & dtPhan_lop.Rows(i)("Ten_lop") & "' AND Ky_hieu = '" & dtPhan_lop.Rows(i)("Ky_hieu") & "'")
+                        Dim dr() As DataRow = dt.Select("Ten_lop = '" & dtPhan_lop.Rows(i)("Ten_lop").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & dtPhan_lop.Rows(i)("Ky_hieu").ToString.Replace("'", "''") & "'")
                         If dr.Length = 1 Then 'Đúng 1 giáo viên được xếp
                             Try
                                 Dim ID_lop As Integer = 0
@@ -89,10 +90,10 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                 If dr(0)("Ten_lop_ghep").ToString <> "" Then
                                     Ten_lop_ghep = dr(0)("Ten_lop_ghep").ToString
                                 End If
-                                Dim dr_Lop() As DataRow = dtLop.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString & "'")
+                                Dim dr_Lop() As DataRow = dtLop.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString.Replace("'", "''") & "'")
                                 If dr_Lop.Length > 0 Then
                                     ID_lop = dr_Lop(0)("ID_lop")
-                                    Dim dr_mon() As DataRow = dtMon.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString & "'")
+                                    Dim dr_mon() As DataRow = dtMon.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString.Replace("'", "''") & "'")
                                     If dr_mon.Length > 0 Then
                                         ID_mon = dr_mon(0)("ID_mon")
 
@@ -130,10 +131,12 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                     Else
                                         dr(0)("Ma_loi_import") = "Môn không có trong chương trình đào tạo"
                                         dtcheckImport.ImportRow(dr(0))
+                                        Exit Try
                                     End If
                                 Else
                                     dr(0)("Ma_loi_import") = "Lớp không có trong hệ thống"
                                     dtcheckImport.ImportRow(dr(0))
+                                    Exit Try
                                 End If
                                 For j As Integer = 0 To dt.Columns.Count - 1
                                     Dim columnName = dt.Columns(j).ColumnName
@@ -168,7 +171,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                     Dim arr_Ten_lop_ghep() As String = Ten_lop_ghep.Split("_")
                                     For ilg As Integer = 0 To arr_Ten_lop_ghep.Length - 1
                                         If arr_Ten_lop_ghep(ilg).ToString <> "" Then
-                                            Dim dr_lg() As DataRow = dtLop.Select("Convert(Ten_lop, 'System.String') ='" & arr_Ten_lop_ghep(ilg) & "'")
+                                            Dim dr_lg() As DataRow = dtLop.Select("Convert(Ten_lop, 'System.String') ='" & arr_Ten_lop_ghep(ilg).Replace("'", "''") & "'")
                                             If dr_lg.Length > 0 Then
                                                 dr_lop_ghep &= dr_lg(0)("ID_lop") & ","
                                                 Dim dr_lg_ten_lg() As DataRow = dtMonHoc.Select("Convert(ID_lop, 'System.String') ='" & dr_lg(0)("ID_lop") & "' AND Convert(ID_mon, 'System.String') ='" & ID_mon & "'")
@@ -197,7 +200,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                                         " Select b.ID_kh_tuan, " & ID_lg_ghep & " AS ID_kh_mon, b.So_tiet, b.So_tiet_ly_thuyet, b.So_tiet_thuc_hanh " &
                                                         " FROM PLAN_KeHoachMon a JOIN " &
                                                         " PLAN_KehoachMonChiTiet b ON b.ID_kh_mon = a.ID_kh_mon " &
-                                                        " WHERE a.ID_lop = " & ID_lop & " AND a.ID_mon = " & ID_mon)
+                                                        " WHERE a.ID_lop = " & ID_lop & " AND a.ID_mon = " & ID_mon & " AND a.Hoc_ky = @Hoc_ky AND a.Nam_hoc = @Nam_hoc", New SqlClient.SqlParameter("@Hoc_ky", Hocky), New SqlClient.SqlParameter("@Nam_hoc", Namhoc))
                                                             dr_kh_mon_ghep &= ID_lg_ghep & ","
                                                             Dim dr_mon_full As DataRow = dtMonHoc.NewRow
                                                             dr_mon_full("ID_kh_mon") = ID_lg_ghep
@@ -209,7 +212,8 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                                             dtMonHoc.Rows.Add(dr_mon_full)
                                                         End If
                                                     Catch ex As Exception
-
+                                                        dr(0)("Ma_loi_import") = ex.Message
+                                                        dtcheckImport.ImportRow(dr(0))
                                                     End Try
 
                                                 End If
@@ -235,14 +239,16 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                                                     "     INSERT INTO PLAN_LopGhepChiTiet(ID_lop_ghep,ID_kh_mon) VALUES (" & id_lg_ghep & "," & dr_kh_mon_ghep.Split(",")(gr) & ")  " &
                                                                     "END")
                                                 Catch ex As Exception
-
+                                                    dr(0)("Ma_loi_import") = ex.Message
+                                                    dtcheckImport.ImportRow(dr(0))
                                                 End Try
 
                                             Next
 
                                         End If
                                     Catch ex As Exception
-
+                                        dr(0)("Ma_loi_import") = ex.Message
+                                        dtcheckImport.ImportRow(dr(0))
                                     End Try
                                 End If
 
@@ -252,7 +258,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                             End Try
 
                         ElseIf dr.Length > 1 Then
-                            Dim dr_grv() As DataRow = dtPhan_lop_detail.Select("Ten_lop = '" & dtPhan_lop.Rows(i)("Ten_lop") & "' AND Ky_hieu = '" & dtPhan_lop.Rows(i)("Ky_hieu") & "'")
+                            Dim dr_grv() As DataRow = dtPhan_lop_detail.Select("Ten_lop = '" & dtPhan_lop.Rows(i)("Ten_lop").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & dtPhan_lop.Rows(i)("Ky_hieu").ToString.Replace("'", "''") & "'")
                             If dr_grv.Length = 1 Then 'Đúng 1 giáo viên được xếp
                                 Try
                                     Dim ID_lop As Integer = 0
@@ -268,10 +274,10 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                     If dr(0)("So_lop_LT").ToString <> "" Then
                                         So_lop_LT = dr(0)("So_lop_LT").ToString
                                     End If
-                                    Dim dr_Lop() As DataRow = dtLop.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString & "'")
+                                    Dim dr_Lop() As DataRow = dtLop.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString.Replace("'", "''") & "'")
                                     If dr_Lop.Length > 0 Then
                                         ID_lop = dr_Lop(0)("ID_lop")
-                                        Dim dr_mon() As DataRow = dtMon.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString & "'")
+                                        Dim dr_mon() As DataRow = dtMon.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString.Replace("'", "''") & "'")
                                         If dr_mon.Length > 0 Then
                                             ID_mon = dr_mon(0)("ID_mon")
                                             Dim param(12) As SqlClient.SqlParameter
@@ -304,7 +310,11 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                             dr_mon_full("ID_mon") = ID_mon
                                             dr_mon_full("ID_lop_ghep") = 0
                                             dtMonHoc.Rows.Add(dr_mon_full)
+                                        Else
+                                            Throw New Exception("Môn không có trong chương trình đào tạo")
                                         End If
+                                    Else
+                                        Throw New Exception("Lớp không có trong hệ thống")
                                     End If
                                     For j As Integer = 0 To dt.Columns.Count - 1
                                         Dim columnName = dt.Columns(j).ColumnName
@@ -355,18 +365,18 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                     Dim ID_kh_mon As Integer = 0
                                     Dim so_top As Integer = 0
                                     Dim So_lop_LT As Integer = 0
-                                    dr = dt.Select("Ten_lop = '" & dr_grv(iG)("Ten_lop") & "' AND Ky_hieu = '" & dr_grv(iG)("Ky_hieu") & "' AND Ma_cb = '" & dr_grv(iG)("Ma_cb") & "'")
+                                    dr = dt.Select("Ten_lop = '" & dr_grv(iG)("Ten_lop").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & dr_grv(iG)("Ky_hieu").ToString.Replace("'", "''") & "' AND Ma_cb = '" & dr_grv(iG)("Ma_cb").ToString.Replace("'", "''") & "' AND So_top = '" & dr_grv(iG)("So_top").ToString.Replace("'", "''") & "' AND So_lop_LT = '" & dr_grv(iG)("So_lop_LT").ToString.Replace("'", "''") & "'")
                                     If dr(0)("So_top").ToString <> "" Then
                                         so_top = dr(0)("So_top").ToString
                                     End If
                                     If dr(0)("So_lop_LT").ToString <> "" Then
                                         So_lop_LT = dr(0)("So_lop_LT").ToString
                                     End If
-                                    Dim dr_Lop() As DataRow = dtLop.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString & "'")
+                                    Dim dr_Lop() As DataRow = dtLop.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString.Replace("'", "''") & "'")
                                     Try
                                         If dr_Lop.Length > 0 Then
                                             ID_lop = dr_Lop(0)("ID_lop")
-                                            Dim dr_mon() As DataRow = dtMon.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString & "'")
+                                            Dim dr_mon() As DataRow = dtMon.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString.Replace("'", "''") & "'")
                                             If dr_mon.Length > 0 Then
                                                 ID_mon = dr_mon(0)("ID_mon")
                                                 Dim param(13) As SqlClient.SqlParameter
@@ -394,7 +404,11 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                                 dr_mon_full("ID_mon") = ID_mon
                                                 dr_mon_full("ID_lop_ghep") = 0
                                                 dtMonHoc.Rows.Add(dr_mon_full)
+                                            Else
+                                                Throw New Exception("Môn không có trong chương trình đào tạo")
                                             End If
+                                        Else
+                                            Throw New Exception("Lớp không có trong hệ thống")
                                         End If
                                         For row As Integer = 0 To dr.Length - 1
                                             If dt.Columns.Contains("Ma_cb") Then
@@ -467,6 +481,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
 
         Finally
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+            If Frm IsNot Nothing Then Frm.Dispose()
         End Try
     End Sub
 End Class
