@@ -47,6 +47,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 End If
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
@@ -103,6 +104,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             End If
             If DialogResult.Yes = MessageBox.Show("Bạn có muốn xóa môn này và lớp tín chỉ được tạo từ môn này khỏi kế hoạch ?", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
                 Dim _ID_kh_mon As Integer = CInt(grvDanhSach.GetFocusedDataRow().Item("ID_kh_mon"))
+                Dim Ten_mon As Object = grvDanhSach.GetFocusedDataRow().Item("Ten_mon")
                 ' pv(1) declares two elements, indexes 0 and 1, one for each procedure parameter.
                 Dim pv(1) As SqlClient.SqlParameter
                 pv(0) = New SqlClient.SqlParameter("@ID_kh_mon", _ID_kh_mon)
@@ -112,9 +114,10 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 ' runs, so the plan is reloaded after the delete.
                 mkhMonCT = New Bussines.KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, mdsID_lops)
                 HienThiKeHoach()
-                SaveLog(733, LoaiSuKien.Xoa, gobjUser.UserName & " xóa môn " & grvDanhSach.GetFocusedDataRow().Item("Ten_mon"))
+                SaveLog(733, LoaiSuKien.Xoa, gobjUser.UserName & " xóa môn " & Ten_mon)
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
