@@ -127,8 +127,8 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                     Dim drsLopTinChi_TC = dtMonTinChi_TC.Select("ID_mon_tc='" & ID_mon_tc & "' AND ID_lops LIKE '" & ID_lop & "'")
                     Dim nLopTCPlan As Integer = Connect.SelectTable("SELECT ISNULL((SELECT SUM(So_top) + SUM(So_lop_lt) FROM PLAN_KeHoachMon WHERE Hoc_ky = " & mHoc_ky & " AND Nam_hoc = '" & Replace(mNam_hoc, "'", "''") & "' AND ID_lop = " & ID_lop & " AND ID_mon = " & ID_mon & "),0)", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
 
-                    ' When either count falls short, all of this row's So_lop_LT lecture sections
-                    ' and So_top practice sections are created.
+                    ' When either count falls short, only the lecture and practice sections that
+                    ' this row's So_lop_LT and So_top still lack are created.
                     If drsLopTinChi_TC.Length < (So_lop_LT + So_top) Or drsLopTinChi_TC.Length < nLopTCPlan Then
                         Dim ID_lop_tc As Integer = 0
                         Dim ID_lop_lt As Integer = 0
@@ -138,7 +138,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         ' Practice sections link to this first existing non-practice section of
                         ' the class unless a lecture section is created below in this run.
                         If drLTCTH.Length > 0 Then ID_lop_top = drLTCTH(0)("ID_lop_tc")
-                        For nLop As Integer = 0 To So_lop_LT - 1
+                        For nLop As Integer = drLTCTH.Length To So_lop_LT - 1
                             Dim _lopTinChi_TC As New ESS.Objects.ESSLopTinChi
                             _lopTinChi_TC.Tu_tuan = GetTu_tuan(ID_mon, ID_lop, dtKeHoachMonDeXuat, _khTuan)
                             _lopTinChi_TC.Den_tuan = GetDen_tuan(ID_mon, ID_lop, dtKeHoachMonDeXuat, _khTuan)
@@ -240,7 +240,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                 Call ImportLopTinChi(_lopTinChi_TC, dtMonTinChi_TC)
                             End If
                         Next
-                        For nLop As Integer = 0 To So_top - 1
+                        For nLop As Integer = drLTCLT.Length To So_top - 1
                             Dim _lopTinChi_TC As New ESS.Objects.ESSLopTinChi
                             _lopTinChi_TC.Tu_tuan = GetTu_tuan(ID_mon, ID_lop, dtKeHoachMonDeXuat, _khTuan)
                             _lopTinChi_TC.Den_tuan = GetDen_tuan(ID_mon, ID_lop, dtKeHoachMonDeXuat, _khTuan)
