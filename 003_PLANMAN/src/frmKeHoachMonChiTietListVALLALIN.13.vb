@@ -159,8 +159,8 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                     Dim rowLTC = dtLTC.Select("ID_mon_tc='" & ID_mon_tc & "' AND ID_lops LIKE '" & ID_lop & "'")
                     Dim CountLop As Integer = Connect.SelectTable("SELECT ISNULL((SELECT SUM(So_top) + SUM(So_lop_lt) FROM PLAN_KeHoachMon WHERE Hoc_ky = " & mHoc_ky & " AND Nam_hoc = '" & Replace(mNam_hoc, "'", "''") & "' AND ID_lop = " & ID_lop & " AND ID_mon = " & mon_id & "),0)").Rows(0)(0)
                     ' Creation runs when the existing single-class sections number fewer than
-                    ' So_lop_LT + So_top from the row or from the plan table. It then creates all
-                    ' fi theory and all den1 practice sections, not only the shortfall. Otherwise
+                    ' So_lop_LT + So_top from the row or from the plan table. It then creates only
+                    ' the theory and practice sections missing from fi and den1. Otherwise
                     ' only the first existing section has its scope updated.
                     If rowLTC.Length < fi + den1 Or rowLTC.Length < CountLop Then
                         Dim ID_lop_lt As Integer = 0
@@ -172,7 +172,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         End If
 
                         'LỚP LÝ THUYẾT
-                        For n As Integer = 0 To fi - 1
+                        For n As Integer = rowThuc_hanh.Length To fi - 1
                             Dim _objESSLTC As New ESSLopTinChi
 
                             _objESSLTC.Tu_tuan = GetTu_tuan(mon_id, ID_lop, dtLopHanhChinh, _khTuan)
@@ -289,7 +289,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         Next
 
                         'LỚP THỰC HÀNH
-                        For n As Integer = 0 To den1 - 1
+                        For n As Integer = rowLThuyet.Length To den1 - 1
                             Dim _objESSLTC As New ESSLopTinChi
 
                             _objESSLTC.Tu_tuan = GetTu_tuan(mon_id, ID_lop, dtLopHanhChinh, _khTuan)
