@@ -20,9 +20,9 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 ' Walk backwards because rows are removed inside the loop. A forward index would
                 ' skip the row that follows each removal.
                 For i As Integer = tbl.Rows.Count - 1 To 0 Step -1
-                    ' A row is kept when ID_mon is equal and ID_lops contains the class ID as
-                    ' text. For example, ID_lop 12 matches ID_lops "5,12".
-                    Dim rows() = dtLop_tin_chi.Select("ID_mon=" & tbl.Rows(i)("ID_mon") & " AND ID_lops Like '%" & tbl.Rows(i)("ID_lop") & "%'")
+                    ' A row is kept when ID_mon is equal and ID_lops contains the class ID as a
+                    ' whole comma-separated item. For example, ID_lop 12 matches ID_lops "5,12".
+                    Dim rows() = dtLop_tin_chi.Select("ID_mon=" & tbl.Rows(i)("ID_mon") & " AND (',' + ID_lops + ',') Like '%," & tbl.Rows(i)("ID_lop") & ",%'")
 
                     If rows.Length = 0 Then
                         tbl.Rows.Remove(tbl.Rows(i))
@@ -87,9 +87,9 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
         Try
             Dim tbl As DataTable = CType(grvDanhSach.DataSource, DataView).ToTable
 
-            ' The grade query runs only when dtLop_tin_chi is loaded. Otherwise the full
-            ' unfiltered copy is kept.
-            If Not IsNothing(dtLop_tin_chi) Then
+            ' The grade query always runs, so only subjects that have grades stay in the
+            ' copy.
+            If Not IsNothing(tbl) Then
                 DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
                 DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormCaption("Loading ...")
                 DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription("Đang khởi tạo dữ liệu ...")
@@ -159,6 +159,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
 
                     Dim params(0) As SqlClient.SqlParameter
                     params(0) = New SqlClient.SqlParameter("@ID_kh_mon", ID_kh_mon)
+                    Dim ten_lop_tach As String = grvDanhSach.GetFocusedRow()("Ten_lop").ToString()
                     ' The procedure creates the new plan-subject record and returns its ID. The
                     ' detail copy below depends on that ID, so it must run after this call.
                     new_ID_kh_mon = ESSConnect.Connect.ExecuteSP("Plan_KeHoachMon_Insert_byID_kh_mon", params)
@@ -188,7 +189,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                     dtSource.DefaultView.Sort = "ID_lop, ID_mon"
 
                     grcDanhSach.DataSource = dtSource.DefaultView
-                    SaveLog(733, mdlEnumNConst.LoaiSuKien.Sua, gobjUser.UserName & " tách lớp " & grvDanhSach.GetFocusedRow()("Ten_lop"))
+                    SaveLog(733, mdlEnumNConst.LoaiSuKien.Sua, gobjUser.UserName & " tách lớp " & ten_lop_tach)
 
                     If MessageBox.Show("Tách lớp thành công!! Khuyến nghị: Nên thực hiện bước tách lớp độc lập, " &
                                    "khi tách xong toàn bộ các lớp cần tách! Bạn nên mở lại kế hoạch, để thực hiện rải tiến độ và kéo giáo viên, phòng học! Bạn muốn mở lại kế hoạch không ?", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
@@ -288,6 +289,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 HienThiKeHoach()
             End If
         Catch ex As Exception
+            MessageBox.Show("Xóa môn không thành công: " & ex.Message)
 
         End Try
     End Sub
@@ -335,6 +337,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 mkhMonCT = New KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, mdsID_lops)
                 HienThiKeHoach()
             End If
+            frmCM.Dispose()
         Catch ex As Exception
 
         End Try
