@@ -24,7 +24,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             Try
                 Dim mID_lop As Integer = grvDanhSach.GetFocusedRow()("ID_lop")
 
-                Dim frmchonlop As lorlaVia_ChonLops = New lorlaVia_ChonLops(mID_lop.ToString, mdsID_lops)
+                Using frmchonlop As lorlaVia_ChonLops = New lorlaVia_ChonLops(mID_lop.ToString, mdsID_lops)
                 frmchonlop.ShowDialog()
 
                 ' Work starts only when the picker reports a confirmed choice through its Tag.
@@ -99,10 +99,14 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                     mkhMonCT = New KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, "0")
                     HienThiKeHoach()
                 End If
+                End Using
 
             Catch ex As Exception
                 mFocus = mFocus
                 mStt = mStt
+                Thongbao("Lỗi khi chọn môn học tự động (ID_lop " & mFocus.ToString() & "): " & ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
+                mkhMonCT = New KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, "0")
+                HienThiKeHoach()
             End Try
 
         Catch ex As Exception
