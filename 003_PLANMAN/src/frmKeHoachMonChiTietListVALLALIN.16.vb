@@ -135,8 +135,8 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 ' the SQL literal intact.
                 Dim mTong_lop As Integer = Connect.SelectTable("SELECT ISNULL((SELECT SUM(So_top) + SUM(So_lop_lt) FROM PLAN_KeHoachMon WHERE Hoc_ky = " & mHoc_ky & " AND Nam_hoc = '" & Replace(mNam_hoc, "'", "''") & "' AND ID_lop = " & mlop & " AND ID_mon = " & mMon & "),0)", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0).Item(0)
                 ' Creation runs when this class has fewer sections than the row asks for or than
-                ' the plan total. Each loop then creates its full count; existing sections are not
-                ' subtracted.
+                ' the plan total. Each loop then creates only the sections of its kind still
+                ' missing.
                 If rLopTinChi.Length < (mSo_lop_giai_phau + mSo_top) Or rLopTinChi.Length < mTong_lop Then 'Add lớp giải phẫu hoặc thực hành cho môn nếu số lớp giải phẫu sang nhau
                     'Xử lý xem lớp giải phẫu chưa được tạo lớp tín chỉ với cặp giải phẫu-thực hành thì tạo thêm
                     Dim mlophocThem As Integer = 0
@@ -151,7 +151,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                     If rLopTinChi_giaiphau.Length > 0 Then
                         mlop_thuchanh_Gheplich = rLopTinChi_giaiphau(0)("ID_lop_tc")
                     End If
-                    For i = 0 To mSo_lop_giai_phau - 1 'Phần chưa tạo thì add thêm lớp
+                    For i = rLopTinChi_giaiphau.Length To mSo_lop_giai_phau - 1 'Phần chưa tạo thì add thêm lớp
                         Dim lopTC As New ESSLopTinChi
                         lopTC.Tu_tuan = GetTu_tuan(mMon, mlop, dtDanhSach, _khTuan)
                         lopTC.Den_tuan = GetDen_tuan(mMon, mlop, dtDanhSach, _khTuan)
@@ -260,7 +260,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         End If
                     Next
 
-                    For j = 0 To mSo_top - 1 'Phần đặt lớp thực hành để ghép với lớp giải phẫubên dưới this
+                    For j = rLopTinChi_thuchanh.Length To mSo_top - 1 'Phần đặt lớp thực hành để ghép với lớp giải phẫubên dưới this
                         Dim lopTC As New ESSLopTinChi
                         lopTC.Tu_tuan = GetTu_tuan(mMon, mlop, dtDanhSach, _khTuan)
                         lopTC.Den_tuan = GetDen_tuan(mMon, mlop, dtDanhSach, _khTuan)
