@@ -92,7 +92,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 End If
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -113,6 +113,8 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                             ' Clearing ID_lops lets the merge button accept these rows again.
                             _d.Rows(i)("Ten_lop_ghep") = ""
                             _d.Rows(i)("ID_lops") = ""
+                            _d.Rows(i)("ID_kh_mons") = ""
+                            _d.Rows(i)("ID_lop_ghep") = 0
                         End If
                     Next
                     grcDanhSach.DataSource = _d
@@ -125,8 +127,10 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             Else
                 Thongbao("Lớp này chưa ghép!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
-        Catch ex As Exception
+        Catch ex As InvalidCastException
             Thongbao("Lớp này chưa ghép!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
