@@ -109,7 +109,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                     End If
                     ' Merged class names are separated by "_", and empty pieces are skipped. An
                     ' empty cell means the row only ensures the plan exists.
-                    Dim strLopGhep As String = dr("Lop_ghep")
+                    Dim strLopGhep As String = dr("Lop_ghep").ToString()
                     If strLopGhep.Length > 0 Then
                         Dim strID_kh_mons As String = ""
                         Dim strLopGheps As String = ""
@@ -136,13 +136,13 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                     Dim ID_kh_mon_ghep As Integer = Connect.SelectTable(" INSERT INTO PLAN_KeHoachMon(Hoc_ky,Nam_hoc,ID_lop,ID_mon,Tong_so_tiet,Ly_thuyet,Thuc_hanh,So_hoc_trinh) 
                                                                                  Select Hoc_ky, Nam_hoc, " & drLopGhep(0)("ID_lop") & " AS ID_lop, ID_mon, Tong_so_tiet, Ly_thuyet, Thuc_hanh, So_hoc_trinh " &
                                                                                 " FROM PLAN_KeHoachMon " &
-                                                                                " WHERE ID_lop = " & ID_lop & " AND ID_mon = " & ID_mon & " SELECT @@IDENTITY", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
+                                                                                " WHERE ID_kh_mon = " & ID_kh_mon & " SELECT @@IDENTITY", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
                                     'Insert kế hoạch môn chi tiết
                                     Connect.Execute(" INSERT INTO PLAN_KehoachMonChiTiet(ID_kh_tuan,ID_kh_mon,So_tiet,So_tiet_ly_thuyet,So_tiet_thuc_hanh) 
                                                         Select b.ID_kh_tuan, " & ID_kh_mon_ghep & " AS ID_kh_mon, b.So_tiet, b.So_tiet_ly_thuyet, b.So_tiet_thuc_hanh 
                                                          FROM PLAN_KeHoachMon a JOIN 
 	                                                          PLAN_KehoachMonChiTiet b ON b.ID_kh_mon = a.ID_kh_mon 
-                                                         WHERE a.ID_lop = " & ID_lop & " AND a.ID_mon = " & ID_mon)
+                                                         WHERE a.ID_kh_mon = " & ID_kh_mon)
                                     strID_kh_mons &= ID_kh_mon_ghep & ","
                                     'Thêm vào datatable mới
                                     Dim drThem As DataRow = dtKeHoachMon.NewRow()
@@ -286,7 +286,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
 
     Private Sub btnCapNhapSoLopTH_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnCapNhapSoLopTH.ItemClick
         Try
-            Dim soLopTH As Integer = InputBox("Nhập số lớp", "Nhập", grvDanhSach.GetFocusedDataRow()("Ly_thuyet").ToString)
+            Dim soLopTH As Integer = InputBox("Nhập số lớp", "Nhập", grvDanhSach.GetFocusedDataRow()("So_top").ToString)
             ' The practice class count is stored in So_top.
             Connect.Execute("UPDATE PLAN_KehoachMon SET So_top = " & soLopTH & " WHERE ID_kh_mon = " & grvDanhSach.GetFocusedDataRow()("ID_kh_mon"))
             grvDanhSach.SetRowCellValue(grvDanhSach.FocusedRowHandle, "So_top", soLopTH)
@@ -336,7 +336,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 MessageBox.Show("Hoàn thành", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
