@@ -33,7 +33,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         Dim ID_kh_mon As Integer = dt1.Rows(dong)("ID_kh_mon")
                         ' Each selected plan is locked by its own statement, and each one is
                         ' logged. If one fails, the plans before it stay locked, the grid is not
-                        ' reloaded, and the empty Catch shows nothing.
+                        ' reloaded, and the error is shown.
                         Connect.Execute("UPDATE PLAN_KeHoachMon SET Lock = 1 WHERE ID_kh_mon = " & ID_kh_mon)
                         SaveLog(733, LoaiSuKien.Sua, gobjUser.UserName & " khóa lớp " & dt1.Rows(dong)("Ten_lop") & " môn " & dt1.Rows(dong)("Ten_mon"))
                     Next
@@ -45,7 +45,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 End If
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -80,7 +80,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -89,7 +89,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             ' The default entry is the current year, a hyphen, then the next year.
             Dim Nam_hoc As String = InputBox("Nhập năm học", "Nhập", DateTime.Now.Year & "-" & (DateTime.Now.Year + 1))
             ' The InputBox text is converted to Integer. Cancel or non-numeric input throws and
-            ' ends the handler silently. Any value of 0 or less prints the whole year.
+            ' ends the handler with a message. Any value of 0 or less prints the whole year.
             Dim Hoc_ky As Integer = InputBox("Nhập học kỳ" + vbNewLine + "Nhập 0 để in toàn bộ năm, nhập 1 để in HK I, nhập 2 để in HK II", "Nhập", 0)
             Dim frmChon As lorlaVia_LuaChonLopHanhChinh = New lorlaVia_LuaChonLopHanhChinh(Nam_hoc)
             frmChon.StartPosition = FormStartPosition.CenterScreen
@@ -135,7 +135,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
 
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -232,7 +232,8 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
 
                         Dim id As Integer = kenh_chitiet("ID_kh_mon")
                         ' A report row is identified by subject and class. Later plans for the
-                        ' same pair reuse the first row instead of adding one.
+                        ' same pair start from a copy of the first row with its own plan, teacher,
+                        ' room and session and empty week cells.
                         Dim drMonLop = dtTienDo.Select("ID_mon='" & kenh_chitiet("ID_mon").ToString & "' AND ID_lop='" & kenh_chitiet("ID_lop") & "'")
                         Dim dr As DataRow
                         If drMonLop.Length = 0 Then
@@ -261,30 +262,40 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                             dr("Co_so") = kenh_chitiet("Ma_co_so")
                             dr("Ca_hoc") = kenh_chitiet("Ca_hoc")
                         Else
-                            dr = drMonLop(0)
+                            dr = dtTienDo.NewRow
+                            dr.ItemArray = drMonLop(0).ItemArray
+                            For index = 0 To dtTuan.Rows.Count - 1
+                                dr("T_" & dtTuan.Rows(index)("ID_kh_tuan").ToString) = DBNull.Value
+                            Next
+                            For Each c As String In {"ID_kh_mon", "Tong_tiet", "Ma_cb", "Ho_ten", "So_phong", "Ca_hoc"}
+                                dr(c) = kenh_chitiet(c)
+                            Next
+                            dr("Co_so") = kenh_chitiet("Ma_co_so")
+                            dr("So_lop") = 1
                         End If
 
                         ' The filter starts with subject and class. Each week that has detail rows
-                        ' adds its period count, e.g. "... AND T_12 ='4'".
+                        ' adds its period count, e.g. "... AND T_12 ='4'"; other weeks must be empty.
                         Dim where As String = "ID_mon='" & kenh_chitiet("ID_mon").ToString & "' AND ID_lop='" & kenh_chitiet("ID_lop").ToString & "'"
                         For i = 0 To dtTuan.Rows.Count - 1
                             Dim ID_kh_tuan As Integer = dtTuan.Rows.Item(i)("ID_kh_tuan").ToString
                             Dim drTuan = dtCT.Select("ID_kh_mon='" & id & "' AND ID_kh_tuan='" & ID_kh_tuan & "'")
                             For x = 0 To drTuan.Length - 1
                                 ' When a week has several detail rows, the cell keeps the last
-                                ' one, but the filter contains all of them. For a reused row this
-                                ' also overwrites the first row's week cells with this plan's
-                                ' values.
+                                ' one, but the filter contains all of them.
                                 dr("T_" & ID_kh_tuan.ToString) = drTuan(x)("Tong_tiet").ToString
                                 where &= " AND T_" & ID_kh_tuan.ToString & " ='" & drTuan(x)("Tong_tiet").ToString & "'"
                             Next
+                            If drTuan.Length = 0 Then
+                                where &= " AND T_" & ID_kh_tuan.ToString & " IS NULL"
+                            End If
                         Next
                         ' The search runs before a new row is added, so a new row is never counted
                         ' against itself.
                         Dim dr1 = dtTienDo.Select(where)
                         ' A new pair adds its row. An existing pair raises So_lop on the first row
-                        ' whose subject, class and filtered weeks match.
-                        If drMonLop.Length = 0 Then
+                        ' whose subject, class and filtered weeks match, or else adds its own row.
+                        If drMonLop.Length = 0 OrElse dr1.Length = 0 Then
                             dtTienDo.Rows.Add(dr)
                         Else
                             If dr1.Length > 0 Then
