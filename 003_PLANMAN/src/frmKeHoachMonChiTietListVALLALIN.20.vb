@@ -105,8 +105,9 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                     For Each dtRow As DataRow In Dt_KH_Mon.Rows
                         Dim Id_kh_mon As Integer = dtRow("ID_kh_mon")
 
-                        ' Report rows are keyed by subject and class. When a pair is already
-                        ' present, the first existing row is reused instead of adding a new one.
+                        ' Report rows are keyed by subject and class. Later plans for the same
+                        ' pair start from a copy of the first row with their own plan, teacher,
+                        ' room and session and empty week cells.
                         Dim drs As DataRow() = Dt_KH_Mon_bao_cao.Select("ID_mon='" + dtRow("ID_mon").ToString() + "'" & " AND ID_lop='" & dtRow("ID_lop") & "'")
                         Dim rr As DataRow
                         If drs.Length = 0 Then
@@ -135,7 +136,16 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                             rr("Ca_hoc") = dtRow("Ca_hoc")
                             rr("Co_so") = dtRow("Ma_co_so")
                         Else
-                            rr = drs(0)
+                            rr = Dt_KH_Mon_bao_cao.NewRow
+                            rr.ItemArray = drs(0).ItemArray
+                            For i1 = 0 To Dt_KH_Tuan.Rows.Count - 1
+                                rr("T_" & Dt_KH_Tuan.Rows(i1)("ID_kh_tuan").ToString()) = DBNull.Value
+                            Next
+                            For Each c As String In {"ID_kh_mon", "Tong_tiet", "Ma_cb", "Ho_ten", "So_phong", "Ca_hoc"}
+                                rr(c) = dtRow(c)
+                            Next
+                            rr("Co_so") = dtRow("Ma_co_so")
+                            rr("So_lop") = 1
                         End If
 
                         'cong du lieu tung tuan
@@ -147,19 +157,22 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                             Dim drsTuan As DataRow() = Dt_KH_Mon_chi_tiet.Select("ID_kh_mon='" & Id_kh_mon & "' AND ID_kh_tuan='" & ID_kh_tuan & "'")
                             For ii = 0 To drsTuan.Length - 1
                                 ' When several detail rows match the same week, the last one's
-                                ' hours win. A week with no detail rows adds nothing to the row or
-                                ' to the filter.
+                                ' hours win. A week with no detail rows must be empty in a matching
+                                ' row.
                                 rr("T_" & ID_kh_tuan.ToString()) = drsTuan(ii)("Tong_tiet").ToString()
                                 ' The filter grows one condition per week that has hours, for
                                 ' example "ID_mon='12' AND ID_lop='5' AND T_3 ='4'".
                                 ss = ss & " AND T_" & ID_kh_tuan.ToString() & " ='" & drsTuan(ii)("Tong_tiet").ToString() & "'"
                             Next
+                            If drsTuan.Length = 0 Then
+                                ss = ss & " AND T_" & ID_kh_tuan.ToString() & " IS NULL"
+                            End If
                         Next
 
                         ' This runs before Rows.Add, so a row created in this pass is not yet in
                         ' the table and cannot match itself.
                         Dim b As DataRow() = Dt_KH_Mon_bao_cao.Select(ss)
-                        If drs.Length = 0 Then
+                        If drs.Length = 0 OrElse b.Length = 0 Then
                             Dt_KH_Mon_bao_cao.Rows.Add(rr)
                         Else
                             If b.Length > 0 Then
@@ -170,7 +183,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
 
                     ' The dictionary is keyed by department ID, so picking the same department
                     ' twice makes Add throw. The Catch below then ends the click with no report
-                    ' and no message.
+                    ' and shows the error message.
                     dic.Add(DtBoMon.Rows(i)("ID_bm"), Dt_KH_Mon_bao_cao)
                 Next
 
@@ -181,7 +194,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
