@@ -167,7 +167,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         ' Starts from the first existing theory section, so practice sections
                         ' still get a theory link when no theory section is created in this pass.
                         If dtLyThuyet.Length > 0 Then ID_lop_lt = dtLyThuyet(0)("ID_lop_tc")
-                        For k As Integer = 0 To So_lop_LT - 1
+                        For k As Integer = dtLyThuyet.Length To So_lop_LT - 1
                             Dim objLopTinChi As New ESSLopTinChi
 
                             objLopTinChi.Tu_tuan = GetTu_tuan(ID_mon, ID_lop, dtAll, _khTuan)
@@ -283,7 +283,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
 
                         Next
 
-                        For k As Integer = 0 To So_top - 1
+                        For k As Integer = dtThucHanh.Length To So_top - 1
                             Dim objLopTinChi As New ESSLopTinChi
 
                             objLopTinChi.Tu_tuan = GetTu_tuan(ID_mon, ID_lop, dtAll, _khTuan)
