@@ -3,6 +3,7 @@ Imports DevExpress.XtraSplashScreen
 Imports ESS.Objects
 Imports ESS.Bussines
 Imports ESSConnect
+Imports System.Text.RegularExpressions
 Partial Public Class frmKeHoachMonChiTietListVALLALIN
     Inherits System.Windows.Forms.Form
 
@@ -58,10 +59,13 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                     Dim drsltcs() As DataRow
                     If ID_lops <> "" Then
                         ' The wildcards make this a contains match on the section's ID_lops text,
-                        ' unlike the update handlers, which use no wildcards.
+                        ' unlike the update handlers, which use no wildcards. Matches that sit
+                        ' inside a longer number are then dropped.
                         drsltcs = tbLoptinchi.Select("ID_mon = " & ID_mon & " AND (ID_lops Like '%" & ID_lop & "%' OR ID_lops Like '%" & ID_lops & "%')")
+                        drsltcs = drsltcs.Where(Function(r) ChuaMaLop(r("ID_lops"), ID_lop.ToString()) OrElse ChuaMaLop(r("ID_lops"), ID_lops)).ToArray()
                     Else
                         drsltcs = tbLoptinchi.Select("ID_mon = " & ID_mon & " AND (ID_lops Like '%" & ID_lop & "%')")
+                        drsltcs = drsltcs.Where(Function(r) ChuaMaLop(r("ID_lops"), ID_lop.ToString())).ToArray()
                     End If
                     For j As Integer = 0 To drsltcs.Count - 1
                         Dim ID_lop_tc As Integer = drsltcs(j).Item("ID_lop_tc")
@@ -258,7 +262,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
     End Sub
     ''' <summary>
     ''' Copies only the row's teacher to its matching sections and their sessions. Any exception is
-    ''' swallowed, so a failure partway leaves some sections updated and reports nothing.
+    ''' shown in a message, and a failure partway leaves earlier sections updated.
     ''' </summary>
     Private Sub UpdateGiaoVienChoLopTinChiSuKien(dr As DataRow)
         Try
@@ -299,12 +303,12 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                 " END ")
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
     ''' Copies only the row's room to its matching sections and their sessions. Any exception is
-    ''' swallowed, so a failure partway leaves some sections updated and reports nothing.
+    ''' shown in a message, and a failure partway leaves earlier sections updated.
     ''' </summary>
     Private Sub UpdatePhongHocChoLopTinChiSuKien(dr As DataRow)
 
@@ -345,7 +349,12 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                  " END ")
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
+
+    Private Shared Function ChuaMaLop(ByVal danhSach As Object, ByVal ma As String) As Boolean
+        If danhSach Is Nothing OrElse IsDBNull(danhSach) OrElse String.IsNullOrEmpty(ma) Then Return False
+        Return Regex.IsMatch(CStr(danhSach), "(^|\D)" & Regex.Escape(ma) & "(\D|$)")
+    End Function
 End Class
