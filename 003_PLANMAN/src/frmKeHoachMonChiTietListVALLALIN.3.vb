@@ -171,7 +171,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 tblMonTudong.Columns.Add("T_" & TBKeHoachTuan.Rows(i)("ID_kh_tuan").ToString)
             Next
             ' Builds one row per subject and major pair. Later plan rows for the same pair go to
-            ' the first matching row, not to a new one.
+            ' the first row with equal weekly hours, or else to a row of their own.
             For Each dr As DataRow In TBKeHoachMon.Rows
                 Dim ID_kh_mon As Integer = dr("ID_kh_mon")
                 ' Every column of this table is a string, so subject and major ids are matched as
@@ -200,8 +200,17 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                     drmon("So_phong") = dr("So_phong")
 
                 Else
-                    ' For a repeated pair, the week cells written below go into this existing row.
-                    drmon = drAr(0)
+                    ' A repeated pair starts from a copy of the first row with its own plan, class,
+                    ' teacher and room and empty week cells.
+                    drmon = tblMonTudong.NewRow
+                    drmon.ItemArray = drAr(0).ItemArray
+                    For i As Integer = 0 To TBKeHoachTuan.Rows.Count - 1
+                        drmon("T_" & TBKeHoachTuan.Rows(i)("ID_kh_tuan").ToString) = DBNull.Value
+                    Next
+                    For Each c As String In {"Khoa_hoc", "ID_lop", "ID_kh_mon", "Tong_tiet", "Ten_lop", "Ma_cb", "Ho_ten", "So_phong"}
+                        drmon(c) = dr(c)
+                    Next
+                    drmon("So_lop") = 1
                 End If
                 Dim strFilter As String = "ID_mon='" & dr("ID_mon").ToString & "' AND ID_chuyen_nganh='" & dr("ID_chuyen_nganh").ToString & "'"
                 For i As Integer = 0 To TBKeHoachTuan.Rows.Count - 1
@@ -215,11 +224,14 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         strFilter = strFilter + " AND T_" & ID_kh_tuan.ToString + " ='" & drKHC(j)("Tong_tiet").ToString & "'"
 
                     Next
+                    If drKHC.Length = 0 Then
+                        strFilter = strFilter + " AND T_" & ID_kh_tuan.ToString + " IS NULL"
+                    End If
                 Next
                 ' Looks for a row of the same subject and major whose week hours equal this plan
                 ' row's hours, week by week.
                 Dim dr2 As DataRow() = tblMonTudong.Select(strFilter)
-                If drAr.Length = 0 Then
+                If drAr.Length = 0 OrElse dr2.Length = 0 Then
                     tblMonTudong.Rows.Add(drmon)
                 Else
                     If dr2.Length > 0 Then
@@ -236,8 +248,9 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
     End Function
     Private Sub frmKeHoachMonChiTiet_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' The gradient runs vertically (90 degrees) over the whole form area on every repaint.
-        Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        Using b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -346,6 +359,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             mkhMonCT = New KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, mdsID_lops)
             HienThiKeHoach()
         End If
+        fCMon.Dispose()
     End Sub
 
     Private Sub cmdKeHoach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKeHoach.Click
