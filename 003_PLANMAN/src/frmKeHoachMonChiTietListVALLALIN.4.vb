@@ -8,6 +8,7 @@ Imports DevExpress.XtraGrid.Views.BandedGrid
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.Utils
 Imports System.Data
+Imports System.Text.RegularExpressions
 Partial Public Class frmKeHoachMonChiTietListVALLALIN
     Inherits System.Windows.Forms.Form
 
@@ -168,15 +169,17 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
 
             ' isCheckGen is only set when Ky_dang_ky is above 0 and the column exists. A row
             ' becomes True when dtLop_tin_chi has a row with the same ID_mon whose ID_lops text
-            ' contains this ID_lop.
+            ' lists this ID_lop as one of its numbers.
             If Ky_dang_ky > 0 Then
                 For Each row As DataRow In _dtSouce.Rows
                     If _dtSouce.Columns.Contains("isCheckGen") Then
                         row("isCheckGen") = False
                         If dtLop_tin_chi IsNot Nothing Then
-                            If dtLop_tin_chi.Select("ID_mon=" & row("ID_mon") & " AND ID_lops Like '%" & row("ID_lop") & "%'").Length > 0 Then
-                                row("isCheckGen") = True
-                            End If
+                            For Each rLtc As DataRow In dtLop_tin_chi.Select("ID_mon=" & row("ID_mon"))
+                                If Array.IndexOf(Regex.Split(rLtc("ID_lops").ToString, "\D+"), row("ID_lop").ToString) >= 0 Then
+                                    row("isCheckGen") = True
+                                End If
+                            Next
                         End If
                     End If
                 Next
@@ -414,21 +417,23 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
 
 
     Private Sub cmdLayHp_Theo_CTrDT_Click(sender As Object, e As EventArgs) Handles cmdLayHp_Theo_CTrDT.Click
-        ' Errors from the dialog are swallowed, and the grid is not reloaded afterwards.
+        ' Errors from the dialog are shown, and the grid is not reloaded afterwards.
         Try
             Dim dlgFrm As New frmLayHocPhan_TheoCTrDT_Ky_KeHoachMon()
             dlgFrm.ShowDialog(mHoc_ky, mNam_hoc)
         Catch ex As Exception
+            Thongbao(ex.Message)
 
         End Try
     End Sub
 
     Private Sub cmdXepTuDongKeHoach_Click(sender As Object, e As EventArgs) Handles cmdXepTuDongKeHoach.Click
-        ' Errors from the dialog are swallowed, and the grid is not reloaded afterwards.
+        ' Errors from the dialog are shown, and the grid is not reloaded afterwards.
         Try
             Dim dlgFrm As New frmXepKeHoachTuDong()
             dlgFrm.ShowDialog(mHoc_ky, mNam_hoc)
         Catch ex As Exception
+            Thongbao(ex.Message)
 
         End Try
     End Sub
