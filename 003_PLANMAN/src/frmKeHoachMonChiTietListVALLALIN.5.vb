@@ -26,6 +26,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             ' Tong_tiet is theory plus practice periods: 30 and 15 give 45.
             If Not dtKeHoachMon.Rows(i)("Ly_thuyet").ToString() = "" Then dtKeHoachMon.Rows(i)("Tong_tiet") = dtKeHoachMon.Rows(i)("Ly_thuyet")
             If Not dtKeHoachMon.Rows(i)("Thuc_hanh").ToString() = "" Then
+                If dtKeHoachMon.Rows(i)("Tong_tiet") Is DBNull.Value Then dtKeHoachMon.Rows(i)("Tong_tiet") = 0
                 dtKeHoachMon.Rows(i)("Tong_tiet") += dtKeHoachMon.Rows(i)("Thuc_hanh")
             End If
         Next
@@ -145,7 +146,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             ' Needs a focused row. With none, the exception goes to the catch below and nothing is
             ' inserted.
             Dim ID_lop_Goc As Integer = grvDanhSach.GetFocusedRow()("ID_lop")
-            Dim f As New lorlaVia_ChonLops(ID_lop_Goc.ToString, mdsID_lops)
+            Using f As New lorlaVia_ChonLops(ID_lop_Goc.ToString, mdsID_lops)
             f.ShowDialog()
             ' Tag is read as the dialog's confirmation flag. Nothing converts to False, so closing
             ' the dialog without confirming does nothing.
@@ -213,10 +214,12 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 mkhMonCT = New KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, "0")
                 HienThiKeHoach()
             End If
+            End Using
 
         Catch ex As Exception
             ID_lop = ID_lop
             k = k
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -332,13 +335,14 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         mkhMonCT.SetGiaoVien(ID_kh_mon, ID_cb, Ho_ten)
                         SaveLog(733, LoaiSuKien.Sua, gobjUser.UserName & " kéo giáo viên " & Ma_cb & " cho lớp " & grvDanhSach.GetRowCellValue(row_index, "Ten_lop") & " môn " & grvDanhSach.GetRowCellValue(row_index, "Ten_mon") & " - ID " & ID_kh_mon)
                         If MessageBox.Show("Bạn vừa kéo giáo viên! Bạn có muốn cật nhập lại các lịch học của lớp này theo giáo viên vừa kéo ?" & vbCrLf & "Nhấn Yes để update, sẽ tiến hành kiểm tra, nếu đã có lịch học sẽ update theo!", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                            UpdateGiaoVienChoLopTinChiSuKien(grvDanhSach.GetFocusedDataRow())
+                            UpdateGiaoVienChoLopTinChiSuKien(grvDanhSach.GetDataRow(row_index))
                         End If
                     End If
                     If drv.Table.Columns.Contains("ID_phong_hoc") Then
                         Dim ID_phong_hoc2 As Integer = drv("ID_phong_hoc")
                         Dim So_phong As String = drv("So_phong")
                         Dim row_index As Integer = gridHitInfo.RowHandle
+                        If gridHitInfo.Column Is Nothing Then Return
                         Dim column As String = gridHitInfo.Column.FieldName
                         Dim ID_kh_mon As Integer = grvDanhSach.GetRowCellValue(row_index, "ID_kh_mon")
                         ' The room is stored only when dropped on the So_phong cell. The log entry
@@ -351,7 +355,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         End If
                         SaveLog(733, LoaiSuKien.Sua, gobjUser.UserName & " kéo phòng " & So_phong & " cho lớp " & grvDanhSach.GetRowCellValue(row_index, "Ten_lop") & " môn " & grvDanhSach.GetRowCellValue(row_index, "Ten_mon") & " - ID " & ID_kh_mon)
                         If MessageBox.Show("Bạn vừa kéo phòng học! Bạn có muốn cật nhập lại các lịch học của lớp này theo phòng học vừa kéo ?" & vbCrLf & "Nhấn Yes để update, sẽ tiến hành kiểm tra, nếu đã có lịch học sẽ update theo!", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                            UpdatePhongHocChoLopTinChiSuKien(grvDanhSach.GetFocusedDataRow())
+                            UpdatePhongHocChoLopTinChiSuKien(grvDanhSach.GetDataRow(row_index))
                         End If
                     End If
                 End If
