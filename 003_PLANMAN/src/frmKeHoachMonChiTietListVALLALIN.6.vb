@@ -105,7 +105,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         If dtRowTongLop.Length > 0 Then
                             lbSoLopKeHoach.Text = dtRowTongLop(0).Item("So_lop").ToString
                         Else
-                            lbSoLop.Text = "..."
+                            lbSoLopKeHoach.Text = "..."
                         End If
                         If dtRowDuBao.Length > 0 Then
                             lbHocLai.Text = dtRowDuBao(0).Item("Tong_so_hoc_lai").ToString
@@ -234,12 +234,12 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             ' current year and week range.
             _khTuan = New KeHoachTuan_BLL(mTu_nam, mDen_nam, Tu_tuan, Den_tuan)
 
-            Dim sqlOneLopTinChi As String = "Select ID_mon_tc,Ky_dang_ky,ID_mon,So_tin_chi FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=" & Ky_dang_ky
+            Dim sqlOneLopTinChi As String = "Select ID_mon_tc,Ky_dang_ky,ID_mon,So_tin_chi,ID_co_so_dao_tao FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=" & Ky_dang_ky
             Dim dtOneLopTinChi As DataTable = Connect.SelectTable(sqlOneLopTinChi)
 
             ' Only main credit classes (ID_lop_lt = 0) are loaded, so those are the only ones
             ' matched and updated.
-            Dim sqlLopTinChi As String = "Select mtc.ID_mon_tc,mtc.Ky_dang_ky,mtc.ID_mon,mtc.So_tin_chi , ltc.STT_lop, ltc.ID_cb, ltc.ID_lop_tc, ltc.ID_dts, ltc.ID_lops, ltc.Tu_tuan, ltc.Den_tuan, ltc.Tu_ngay, ltc.Den_ngay FROM PLAN_MonTinChi_TC mtc JOIN PLAN_LopTinChi_TC ltc ON ltc.ID_mon_tc = mtc.ID_mon_tc AND ltc.ID_lop_lt =0 AND mtc.Ky_dang_ky = " & Ky_dang_ky
+            Dim sqlLopTinChi As String = "Select mtc.ID_mon_tc,mtc.Ky_dang_ky,mtc.ID_mon,mtc.So_tin_chi , ltc.STT_lop, ltc.ID_cb, ltc.ID_lop_tc, ltc.ID_dts, ltc.ID_lops, ltc.Tu_tuan, ltc.Den_tuan, ltc.Tu_ngay, ltc.Den_ngay, ltc.Ten_lop_hp FROM PLAN_MonTinChi_TC mtc JOIN PLAN_LopTinChi_TC ltc ON ltc.ID_mon_tc = mtc.ID_mon_tc AND ltc.ID_lop_lt =0 AND mtc.Ky_dang_ky = " & Ky_dang_ky
             Dim dtLopTinChi As DataTable = Connect.SelectTable(sqlLopTinChi)
 
             Dim sqlViewKeHoachMon As String = "Select ID_kh_mon,ID_mon,ID_lop FROM PLAN_KeHoachMon WHERE Hoc_ky = " & mHoc_ky & " AND Nam_hoc = '" & Replace(mNam_hoc, "'", "''") & "'"
