@@ -168,21 +168,23 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         firstTuanThu = Tuan_thu
                         Tu_nam = khTuan(j).Nam
                         Tu_ngay = GetTuNgay(Tu_nam, firstTuanThu, _khTuan)
-                        ' A planned value in the final week alone starts no phase, since this loop
-                        ' then has nothing to scan.
+                        If j = khTuan.Count - 1 Then
+                            dsGiaidoan.Add(New Giai_doan(Tu_nam, Tu_nam, firstTuanThu, firstTuanThu, Tu_ngay, GetDenNgay(Tu_nam, firstTuanThu, _khTuan), rows(0).Item("T." & khTuan(j).ID_kh_tuan)))
+                        End If
                         For i As Integer = j + 1 To khTuan.Count - 1
                             If source.Columns.Contains("T." & khTuan(i).ID_kh_tuan) Then
                                 Dim Tuan_den As Integer = khTuan(i).Tuan_thu
                                 Dim Nam_den As Integer = khTuan(i).Nam
 
                                 ' Because j trails i by one, each week is compared with the week
-                                ' just before it. Reaching the final week always closes the phase
-                                ' and includes that week, whatever its cell holds.
+                                ' just before it. Reaching the final week always closes the phase,
+                                ' and includes that week when it holds the same value.
                                 If Not (IsNumeric(rows(0).Item("T." & khTuan(i).ID_kh_tuan)) Or rows(0).Item("T." & khTuan(j).ID_kh_tuan).ToString.Split("/").Length = 2) Or i = khTuan.Count - 1 Or rows(0).Item("T." & khTuan(i).ID_kh_tuan).ToString <> rows(0).Item("T." & khTuan(j).ID_kh_tuan).ToString Then
-                                    ' Except at the final week, the phase ends at the week number
-                                    ' one less than week i.
-                                    firstTuanDen = IIf(i = khTuan.Count - 1, Tuan_den, Tuan_den - 1)
-                                    den_nam = IIf(i = khTuan.Count - 1, Nam_den, khTuan(i - 1).Nam)
+                                    ' Except at a kept final week, the phase ends at the entry just
+                                    ' before week i.
+                                    Dim giu_cuoi As Boolean = i = khTuan.Count - 1 AndAlso rows(0).Item("T." & khTuan(i).ID_kh_tuan).ToString = rows(0).Item("T." & khTuan(j).ID_kh_tuan).ToString
+                                    firstTuanDen = IIf(giu_cuoi, Tuan_den, khTuan(i - 1).Tuan_thu)
+                                    den_nam = IIf(giu_cuoi, Nam_den, khTuan(i - 1).Nam)
                                     Den_ngay = GetDenNgay(den_nam, firstTuanDen, _khTuan)
                                     dsGiaidoan.Add(New Giai_doan(Tu_nam, den_nam, firstTuanThu, firstTuanDen, Tu_ngay, Den_ngay, rows(0).Item("T." & khTuan(j).ID_kh_tuan)))
                                     firstTuanThu = 0
@@ -190,8 +192,9 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                     Tu_nam = 0
                                     den_nam = 0
                                     ' The outer Next adds one, so scanning resumes at week i and
-                                    ' the week that broke the run can start the next phase.
-                                    j = i - 1
+                                    ' the week that broke the run can start the next phase; a kept
+                                    ' final week is passed over.
+                                    j = IIf(giu_cuoi, i, i - 1)
                                     Exit For
                                 End If
                             End If
@@ -230,6 +233,9 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                             firstTuanThu = Tuan_thu
                             Tu_nam = khTuan(j).Nam
                             Tu_ngay = GetTuNgay(Tu_nam, firstTuanThu, _khTuan)
+                            If j = khTuan.Count - 1 Then
+                                dsGiaidoan.Add(New Giai_doan(Tu_nam, Tu_nam, firstTuanThu, firstTuanThu, Tu_ngay, GetDenNgay(Tu_nam, firstTuanThu, _khTuan), rows(0).Item("T." & khTuan(j).ID_kh_tuan)))
+                            End If
                             For i As Integer = j + 1 To khTuan.Count - 1
                                 If source.Columns.Contains("T." & khTuan(i).ID_kh_tuan) Then
                                     Dim Tuan_den As Integer = khTuan(i).Tuan_thu
@@ -245,7 +251,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                         Den_ngay = GetDenNgay(den_nam, firstTuanDen, _khTuan)
                                     Else
                                         If Not (IsNumeric(rows(0).Item("T." & khTuan(i).ID_kh_tuan)) Or rows(0).Item("T." & khTuan(j).ID_kh_tuan).ToString.Split("/").Length = 2) Or i = khTuan.Count - 1 Or rows(0).Item("T." & khTuan(i).ID_kh_tuan).ToString <> rows(0).Item("T." & khTuan(j).ID_kh_tuan).ToString Then
-                                            firstTuanDen = IIf(i = khTuan.Count - 1, Tuan_den, Tuan_den - 1)
+                                            firstTuanDen = IIf(i = khTuan.Count - 1 AndAlso rows(0).Item("T." & khTuan(i).ID_kh_tuan).ToString = rows(0).Item("T." & khTuan(j).ID_kh_tuan).ToString, Tuan_den, khTuan(i - 1).Tuan_thu)
                                             ' This equals Tu_nam here, since the year check above
                                             ' did not fire.
                                             den_nam = khTuan(i).Nam
@@ -258,11 +264,12 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                                         End If
                                     End If
                                     dsGiaidoan.Add(New Giai_doan(Tu_nam, den_nam, firstTuanThu, firstTuanDen, Tu_ngay, Den_ngay, rows(0).Item("T." & khTuan(j).ID_kh_tuan)))
+                                    ' A phase that kept week i leaves it out of the outer scan.
+                                    j = IIf(firstTuanDen = Tuan_den AndAlso den_nam = Nam_den, i, i - 1)
                                     firstTuanThu = 0
                                     firstTuanDen = 0
                                     Tu_nam = 0
                                     den_nam = 0
-                                    j = i - 1
                                     Exit For
                                 End If
                                 ' Reached only when week i has no column in the source.
