@@ -137,30 +137,31 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                     ID_mon_tc = rowMonTinChi(0)("ID_mon_tc")
                 End If
 
-                ' LIKE '%x%' is a substring match, so ID_lop 5 also matches a list containing 15
-                ' or 25. The count here decides between creating sections and only updating the
+                ' Commas are put around ID_lops so ID_lop must match a whole list item, not a
+                ' substring. The count here decides between creating sections and only updating the
                 ' scope of the first match.
-                Dim rowLopTC_TongHop = dtLopTinChiTongHop.Select("ID_mon_tc='" & ID_mon_tc & "' AND ID_lops LIKE '%" & ID_lop & "%'")
+                Dim rowLopTC_TongHop = dtLopTinChiTongHop.Select("ID_mon_tc='" & ID_mon_tc & "' AND (',' + ID_lops + ',') LIKE '%," & ID_lop & ",%'")
                 Dim So_top_lop_thuc_te As Integer = Connect.SelectTable("SELECT ISNULL((SELECT SUM(So_top) + SUM(So_lop_lt) FROM PLAN_KeHoachMon WHERE Hoc_ky = " & mHoc_ky & " AND Nam_hoc = '" & Replace(mNam_hoc, "'", "''") & "' AND ID_lop = " & ID_lop & " AND ID_mon = " & ID_mon & "),0)", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
                 ' New sections are created if there are fewer than the row's lecture-plus-practice
-                ' count, or fewer than the plan total for this class and subject in the term.
+                ' count, or fewer than the plan total for this class and subject in the term; only
+                ' the lecture and practice sections still missing are created.
                 ' Otherwise only the first matching section's scope is updated.
                 If rowLopTC_TongHop.Length < (So_lop_LT + So_top) Or rowLopTC_TongHop.Length < So_top_lop_thuc_te Then
 
                     Dim objSumIDlop As Integer = 0
                     Dim objSumIDlopTH As Integer = 0
                     Dim ID_lop_tc_TH As Integer = 0
-                    ' LIKE without wildcards is an exact match on ID_lops, unlike the substring
+                    ' LIKE without wildcards is an exact match on ID_lops, unlike the list-item
                     ' match above.
-                    Dim rowLopTCDaTaoTH = dtLopTinChiTongHop.Select("ID_mon_tc='" & ID_mon_tc & "' AND ID_lops LIKE '" & ID_lop & "' AND isThuc_hanh = 1")
-                    Dim rowLopTCDaTaoLT = dtLopTinChiTongHop.Select("ID_mon_tc='" & ID_mon_tc & "' AND ID_lops LIKE '" & ID_lop & "' AND isThuc_hanh = 0")
+                    Dim rowLopTCDaTaoTH = dtLopTinChiTongHop.Select("ID_mon_tc='" & ID_mon_tc & "' AND ID_lops LIKE '" & If(ID_lops.Trim <> "", ID_lops, ID_lop.ToString) & "' AND isThuc_hanh = 1")
+                    Dim rowLopTCDaTaoLT = dtLopTinChiTongHop.Select("ID_mon_tc='" & ID_mon_tc & "' AND ID_lops LIKE '" & If(ID_lops.Trim <> "", ID_lops, ID_lop.ToString) & "' AND isThuc_hanh = 0")
                     ' An existing lecture section becomes the parent of practice sections when no
                     ' lecture section is created in this click.
                     If rowLopTCDaTaoLT.Length > 0 Then
                         ID_lop_tc_TH = rowLopTCDaTaoLT(0)("ID_lop_tc")
                     End If
 
-                    For i = 0 To So_lop_LT - 1
+                    For i = rowLopTCDaTaoLT.Length To So_lop_LT - 1
                         Dim ltc_LT = New ESSLopTinChi
                         ltc_LT.Tu_tuan = GetTu_tuan(ID_mon, ID_lop, dsTKB, _khTuan)
                         ltc_LT.Den_tuan = GetDen_tuan(ID_mon, ID_lop, dsTKB, _khTuan)
@@ -273,7 +274,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         End If
                     Next
 
-                    For i = 0 To So_top - 1
+                    For i = rowLopTCDaTaoTH.Length To So_top - 1
                         Dim ltc_TH = New ESSLopTinChi
                         ltc_TH.Tu_tuan = GetTu_tuan(ID_mon, ID_lop, dsTKB, _khTuan)
                         ltc_TH.Den_tuan = GetDen_tuan(ID_mon, ID_lop, dsTKB, _khTuan)
