@@ -46,6 +46,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 grvDanhSach_FocusedRowChanged(Nothing, Nothing)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message)
 
         End Try
     End Sub
@@ -305,6 +306,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                         Dim sTempFileName As String = Application.StartupPath & "\temp" & DateTime.Now.ToString("ddMMyyyyHHmm") & ".xlsx"
                         grcDanhSach.ExportToXlsx(sTempFileName)
                         xls.LoadFromFile(sTempFileName)
+                        File.Delete(sTempFileName)
 
                         Dim sheet As Spire.Xls.Worksheet = xls.Worksheets(0)
                         sheet.Name = "Giao diện xem"
@@ -360,6 +362,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                 System.Diagnostics.Process.Start(SaveFileDialog1.FileName)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message)
 
         Finally
             ' The wait form is closed even when the export fails.
