@@ -56,7 +56,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 Dim xm As New lorlaVia_TuyChonTietKhiGenSuKien
                 xm.ShowDialog()
                 ' The dialog must set Tag to True for the run to continue.
-                If xm.Tag = False Then Exit Sub
+                If xm.Tag = False Then
+                    xm.Dispose()
+                    Exit Sub
+                End If
                 Dim CaiDat As New CaiDatChiaSuKien
                 CaiDat.TaoLopTheoTinhChat = xm.rdTaoLopTheoTinhChat.Checked
                 CaiDat.ChiaTheoBoiTiet = xm.rdChiaTheoBoiTiet.Checked
@@ -66,6 +69,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 CaiDat.BoiSoTietLyThuyet = xm.nrBoiLyThuyet.Value
                 CaiDat.BoiSoTietThucHanh = xm.nrBoiThucHanh.Value
                 CaiDat.BoiSoTietChung = xm.nrBoiChung.Value
+                xm.Dispose()
                 ' The wait form is already open here, so exits after this point depend on the
                 ' Finally block to close it.
                 SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
@@ -126,14 +130,16 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     End If
                 End If
                 Dim dtrMonTC = tblMonTC.Select("ID_mon='" & id_mon & "' AND ID_co_so_dao_tao = '" & id_co_so & "'")
-                ' id holds the new subject id only when the week check below passes. Otherwise it
-                ' stays 0 for every later lookup and insert.
+                ' id holds the existing subject id, or the new one only when the week check below
+                ' passes. Otherwise it stays 0 for every later lookup and insert.
                 Dim id As Integer = 0
                 '2. Kiem tra nêu mon đó chưa tồn tại thi tạo ra môn học này và cả lớp tín chỉ luôn
                 Dim cachChiaLT_TH As Boolean = True
-                ' This block always runs, so every pass that gets this far inserts a new subject
-                ' record for the period.
-                If True Then
+                ' An existing subject record for the period is reused; otherwise a new one is
+                ' inserted.
+                If dtrMonTC.Length > 0 Then
+                    id = dtrMonTC(0)("ID_mon_tc")
+                Else
                     '' Tinh so luong tin chi o cap mon
                     Dim objMonTC As New ESSLopTinChi
                     objMonTC.Tu_tuan = GetTu_tuan(id_mon, id_lop, tbGV, _khTuan)
@@ -159,7 +165,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 End If
 
                 '3. Kiem tra xem lop ghep da ton tai hay chua
-                Dim drLops = tbLopTC.Select("ID_mon_tc='" & id & "' AND ID_lops LIKE '%" & id_lop & "%'")
+                Dim drLops = tbLopTC.Select("ID_mon_tc='" & id & "' AND (',' + ID_lops + ',') LIKE '%," & id_lop & ",%'")
                 Dim So_lop_da_tao_mon As Integer = ESSConnect.Connect.SelectTable("SELECT ISNULL((SELECT SUM(So_top) + SUM(So_lop_lt) FROM " & "PLAN_KeHoachMon" & " WHERE Hoc_ky = " & mHoc_ky & " AND Nam_hoc = '" & Replace(mNam_hoc, "'", "''") & "' AND ID_lop = " & id_lop & " AND ID_mon = " & id_mon & "),0)", False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
                 ' Sections are created when fewer exist than the row asks for (So_lop_LT + So_top)
                 ' or than the plan total. For example, with 1 existing section, So_lop_LT 1 and
@@ -255,8 +261,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         End If
 
                         ' This counts non-practice rows anywhere in tbLopTC whose name contains
-                        ' the base name. The practice loop counts the same rows, so practice names
-                        ' are numbered from the theory sections.
+                        ' the base name. The practice loop counts every row with the base name, so
+                        ' practice names take the next number after all sections.
                         For ind As Integer = 0 To tbLopTC.Rows.Count - 1
                             If Not CBool(tbLopTC.Rows(ind)("isThuc_hanh").ToString) And tbLopTC.Rows(ind)("Ten_lop_hp").ToString.Contains(ten_nhom_mon) Then
                                 index += 1
@@ -388,7 +394,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         End If
 
                         For ind As Integer = 0 To tbLopTC.Rows.Count - 1
-                            If Not CBool(tbLopTC.Rows(ind)("isThuc_hanh").ToString) And tbLopTC.Rows(ind)("Ten_lop_hp").ToString.Contains(ten_nhom_mon) Then
+                            If tbLopTC.Rows(ind)("Ten_lop_hp").ToString.Contains(ten_nhom_mon) Then
                                 index += 1
                             End If
                         Next
