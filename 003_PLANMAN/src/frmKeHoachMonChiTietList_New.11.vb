@@ -57,7 +57,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 grvDanhSach_FocusedRowChanged(Nothing, Nothing)
             End If
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
