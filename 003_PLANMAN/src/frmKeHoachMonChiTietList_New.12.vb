@@ -38,6 +38,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         Dim fileName As String = Application.StartupPath & "\temp" & DateTime.Now.ToString("ddMMyyyyHHmm") & ".xlsx"
                         grcDanhSach.ExportToXlsx(fileName)
                         wb.LoadFromFile(fileName)
+                        File.Delete(fileName)
                         Dim ws As Spire.Xls.Worksheet = wb.Worksheets(0)
                         ws.Name = "Giao diện xem"
                         wb_temp.Worksheets.AddCopy(ws)
@@ -91,7 +92,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 Process.Start(SaveFileDialog1.FileName)
             End If
         Catch ex As Exception
-
+            SplashScreenManager.CloseForm(False)
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
