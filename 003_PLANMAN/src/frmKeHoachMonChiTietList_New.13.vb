@@ -123,7 +123,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         If dtLop.Rows(i)("Ten_lop").ToString = "104181" Then
                             dtLop.Rows(i)("Ten_lop") = "104181"
                         End If
-                        Dim dr As DataRow() = dtS.Select("Ten_lop = '" & dtLop.Rows(i)("Ten_lop") & "' AND Ky_hieu = '" & dtLop.Rows(i)("Ky_hieu") & "'")
+                        Dim dr As DataRow() = dtS.Select("Ten_lop = '" & dtLop.Rows(i)("Ten_lop").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & dtLop.Rows(i)("Ky_hieu").ToString.Replace("'", "''") & "'")
                         ' A single row becomes one plan with weekly rows from its cells, followed
                         ' by merged classes if Ten_lop_ghep is set.
                         If dr.Length = 1 Then
@@ -148,12 +148,12 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                 End If
 
                                 ' The class is matched by name, and the first match is used.
-                                Dim drLop As DataRow() = dtLopSelect.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString & "'")
+                                Dim drLop As DataRow() = dtLopSelect.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString.Replace("'", "''") & "'")
                                 If drLop.Length > 0 Then
                                     ID_lop = drLop(0)("ID_lop")
                                     ' The subject must belong to the class's training program. Its
                                     ' default hours, credits and order come from that program row.
-                                    Dim drMON As DataRow() = dtDT.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString & "'")
+                                    Dim drMON As DataRow() = dtDT.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString.Replace("'", "''") & "'")
                                     If drMON.Length > 0 Then
                                         ID_mon = drMON(0)("ID_mon")
                                         Dim Params(12) As SqlClient.SqlParameter
@@ -199,10 +199,12 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                     Else
                                         dr(0)("Ma_loi_import") = "Môn không có trong chương trình đào tạo"
                                         dtErro.ImportRow(dr(0))
+                                        Continue For
                                     End If
                                 Else
                                     dr(0)("Ma_loi_import") = "Lớp không có trong hệ thống"
                                     dtErro.ImportRow(dr(0))
+                                    Continue For
                                 End If
 
 
@@ -253,7 +255,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                         If arr(j).ToString = "" Then Continue For
                                         ' Comparing as text lets names that look numeric match
                                         ' whatever the column type of Ten_lop.
-                                        Dim drLopG = dtLopSelect.Select("Convert(Ten_lop, 'System.String') ='" & arr(j) & "'")
+                                        Dim drLopG = dtLopSelect.Select("Convert(Ten_lop, 'System.String') ='" & arr(j).Replace("'", "''") & "'")
                                         If drLopG.Length > 0 Then
                                             ID_lops = ID_lops & drLopG(0)("ID_lop") & ","
                                             Dim drKHM As DataRow() = dtKHM.Select("Convert(ID_lop, 'System.String') ='" & drLopG(0)("ID_lop") & "' AND Convert(ID_mon, 'System.String') ='" & ID_mon & "'")
@@ -291,12 +293,13 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                                                              " Select b.ID_kh_tuan, " & ID_kh_mon_ghep & " AS ID_kh_mon, b.So_tiet, b.So_tiet_ly_thuyet, b.So_tiet_thuc_hanh " &
                                                                              " FROM PLAN_KeHoachMon a JOIN " &
                                                                              " PLAN_KehoachMonChiTiet b ON b.ID_kh_mon = a.ID_kh_mon " &
-                                                                             " WHERE a.ID_lop = " & ID_lop & " AND a.ID_mon = " & ID_mon
-                                                        ' The copy matches the source on class and subject
-                                                        ' only. It takes the weekly rows of the current
+                                                                             " WHERE a.ID_lop = " & ID_lop & " AND a.ID_mon = " & ID_mon &
+                                                                             " AND a.Hoc_ky = @Hoc_ky AND a.Nam_hoc = @Nam_hoc"
+                                                        ' The copy matches the source on class, subject,
+                                                        ' semester and year. It takes the weekly rows of the current
                                                         ' class's plans for this subject and attaches them
                                                         ' to the new plan.
-                                                        Connect.Execute(sqlCopyChiTiet)
+                                                        Connect.Execute(sqlCopyChiTiet, New SqlClient.SqlParameter("@Hoc_ky", Hoc_ky), New SqlClient.SqlParameter("@Nam_hoc", Nam_hoc))
                                                         ID_kh_mons = ID_kh_mons & ID_kh_mon_ghep & ","
                                                         Dim newDRKH As DataRow = dtKHM.NewRow()
                                                         newDRKH("ID_kh_mon") = ID_kh_mon_ghep
@@ -309,7 +312,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                                     End If
 
                                                 Catch ex As Exception
-
+                                                    dr(0)("Ma_loi_import") = ex.Message
+                                                    dtErro.ImportRow(dr(0))
                                                 End Try
                                             End If
                                         End If
@@ -353,6 +357,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                             Next
                                         End If
                                     Catch ex As Exception
+                                        dr(0)("Ma_loi_import") = ex.Message
+                                        dtErro.ImportRow(dr(0))
                                     End Try
                                 End If
                             Catch ex As Exception
@@ -368,7 +374,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             ' row for them and they become a single plan. Otherwise each distinct
                             ' combination becomes its own group plan further down. Ten_lop_ghep is
                             ' not read in either multi-row branch.
-                            Dim drG As DataRow() = dtLopMon.Select("Ten_lop = '" & dtLop.Rows(i)("Ten_lop") & "' AND Ky_hieu = '" & dtLop.Rows(i)("Ky_hieu") & "'")
+                            Dim drG As DataRow() = dtLopMon.Select("Ten_lop = '" & dtLop.Rows(i)("Ten_lop").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & dtLop.Rows(i)("Ky_hieu").ToString.Replace("'", "''") & "'")
                             If drG.Length = 1 Then
                                 Try
                                     Dim ID_kh_mon As Integer = 0
@@ -382,10 +388,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                     If dr(0)("So_lop_LT").ToString <> "" Then
                                         So_lop_LT = dr(0)("So_lop_LT").ToString
                                     End If
-                                    Dim drLop As DataRow() = dtLopSelect.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString & "'")
+                                    Dim drLop As DataRow() = dtLopSelect.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString.Replace("'", "''") & "'")
                                     If drLop.Length > 0 Then
                                         ID_lop = drLop(0)("ID_lop")
-                                        Dim drMON As DataRow() = dtDT.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString & "'")
+                                        Dim drMON As DataRow() = dtDT.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString.Replace("'", "''") & "'")
                                         If drMON.Length > 0 Then
                                             ID_mon = drMON(0)("ID_mon")
                                             Dim Params(12) As SqlClient.SqlParameter
@@ -421,7 +427,11 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                             newDR("ID_mon") = ID_mon
                                             newDR("ID_lop_ghep") = 0
                                             dtKHM.Rows.Add(newDR)
+                                        Else
+                                            Throw New Exception("Môn không có trong chương trình đào tạo")
                                         End If
+                                    Else
+                                        Throw New Exception("Lớp không có trong hệ thống")
                                     End If
                                     ' Here the rows share class, subject, teacher and counts, so
                                     ' they are merged. For each week column, the theory and
@@ -481,21 +491,21 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                     Dim ID_mon As Integer = 0
                                     Dim So_top As Integer = 0
                                     Dim So_lop_LT As Integer = 0
-                                    ' Ma_cb is added to the filter so each group takes only the
-                                    ' rows of its own teacher. The first matching row supplies
+                                    ' Ma_cb, So_top and So_lop_LT are added to the filter so each
+                                    ' group takes only its own rows. The first matching row supplies
                                     ' So_top, So_lop_LT, teacher and room.
-                                    dr = dtS.Select("Ten_lop = '" & drG(j)("Ten_lop") & "' AND Ky_hieu = '" & drG(j)("Ky_hieu") & "' AND Ma_cb = '" & drG(j)("Ma_cb") & "'")
+                                    dr = dtS.Select("Ten_lop = '" & drG(j)("Ten_lop").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & drG(j)("Ky_hieu").ToString.Replace("'", "''") & "' AND Ma_cb = '" & drG(j)("Ma_cb").ToString.Replace("'", "''") & "' AND So_top = '" & drG(j)("So_top").ToString.Replace("'", "''") & "' AND So_lop_LT = '" & drG(j)("So_lop_LT").ToString.Replace("'", "''") & "'")
                                     If dr(0)("So_top").ToString <> "" Then
                                         So_top = dr(0)("So_top").ToString
                                     End If
                                     If dr(0)("So_lop_LT").ToString <> "" Then
                                         So_lop_LT = dr(0)("So_lop_LT").ToString
                                     End If
-                                    Dim drLop As DataRow() = dtLopSelect.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString & "'")
+                                    Dim drLop As DataRow() = dtLopSelect.Select("Ten_lop = '" & dr(0)("Ten_lop").ToString.Replace("'", "''") & "'")
                                     Try
                                         If drLop.Length > 0 Then
                                             ID_lop = drLop(0)("ID_lop")
-                                            Dim drMON As DataRow() = dtDT.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString & "'")
+                                            Dim drMON As DataRow() = dtDT.Select("ID_lop = " & ID_lop & " AND Ky_hieu = '" & dr(0)("Ky_hieu").ToString.Replace("'", "''") & "'")
                                             If drMON.Length > 0 Then
                                                 ID_mon = drMON(0)("ID_mon")
                                                 Dim Params(13) As SqlClient.SqlParameter
@@ -522,7 +532,11 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                                 newDR("ID_mon") = ID_mon
                                                 newDR("ID_lop_ghep") = 0
                                                 dtKHM.Rows.Add(newDR)
+                                            Else
+                                                Throw New Exception("Môn không có trong chương trình đào tạo")
                                             End If
+                                        Else
+                                            Throw New Exception("Lớp không có trong hệ thống")
                                         End If
 
                                         ' Unlike the merged branch, cells are not summed here:
