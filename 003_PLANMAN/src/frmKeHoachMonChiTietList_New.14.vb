@@ -56,7 +56,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
@@ -145,6 +145,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
             ' Logged only after the delete and reload finished without an exception.
             SaveLog(733, LoaiSuKien.Xoa, gobjUser.UserName & " xóa môn " & Ten_mon)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
