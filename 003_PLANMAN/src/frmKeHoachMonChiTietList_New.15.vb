@@ -21,7 +21,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
             frm.ShowDialog()
             ' The options form reports its result through Tag. A cancelled dialog stops here
             ' before any table is read or any row is written.
-            If frm.Tag = False Then Exit Sub
+            If frm.Tag = False Then
+                frm.Dispose()
+                Exit Sub
+            End If
             ' These settings are handed unchanged to every section insert below. They decide how
             ' weekly periods are split into schedule events.
             Dim caiDat As New CaiDatChiaSuKien
@@ -37,6 +40,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 .BoiSoTietThucHanh = Convert.ToInt32(frm.nrBoiThucHanh.Value)
                 .BoiSoTietChung = Convert.ToInt32(frm.nrBoiChung.Value)
             End With
+            frm.Dispose()
             SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
             SplashScreenManager.Default.SetWaitFormDescription("Đang khởi tạo dữ liệu...")
             Dim dsLopTinChi As New List(Of Integer)
@@ -214,17 +218,22 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     mMonTC.Tich_hop = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, ID_mon, "Tich_hop")), GetValueFromSource(ID_kh_mon, ID_mon, "Tich_hop"), 0)
                     mMonTC.Kiem_tra = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, ID_mon, "Kiem_tra")), GetValueFromSource(ID_kh_mon, ID_mon, "Kiem_tra"), 0)
 
-                    ' The returned ID keys every section query below for this class.
+                    ' The period's existing subject record keys every section query below for
+                    ' this class; else the returned ID of a new one.
+                    If arrMonTC.Length > 0 Then
+                        ID_mon_tc = arrMonTC(0)("ID_mon_tc")
+                    Else
                     ID_mon_tc = bllMonTinChi.ThemMoi_ESSMonTinChi_CoSo(mMonTC)
                     'Cập nhật các thông tin cho các lớp cũ
                     ImportMonTinChi(mMonTC, dtMonTC)
+                    End If
                     'Loc để kiểm tra lớp đã chi tin chỉ chưa
                     Dim arrLopTC() As DataRow = dtLopTC.Select("ID_mon_tc='" & ID_mon_tc & "' AND ID_lops LIKE '" & ID_lop & "'")
                     Dim tongSoLop1 = ESSConnect.Connect.SelectTable("SELECT ISNULL((SELECT SUM(So_top) + SUM(So_lop_lt) FROM PLAN_KeHoachMon WHERE Hoc_ky = " & mHoc_ky & " AND Nam_hoc = '" & Replace(mNam_hoc, "'", "''") & "' AND ID_lop = " & ID_lop & " AND ID_mon = " & ID_mon & "),0)", False, ESSConnect.CacheConnect.CacheExpiryTime.ExpiryDefault)
                     ' Or evaluates both tests. Falling short of either the declared count or the
-                    ' plan total runs the loops below, which always make So_lop_LT theory and
-                    ' So_lop_TH practice attempts. Example: 1 theory + 2 practice declared and 1
-                    ' existing gives 1 < 3, so three are attempted.
+                    ' plan total runs the loops below, which make only the theory and practice
+                    ' sections still missing. Example: 1 theory + 2 practice declared and 1
+                    ' existing theory gives 1 < 3, so two practice sections are attempted.
                     If arrLopTC.Length < (So_lop_LT + So_lop_TH) Or arrLopTC.Length < tongSoLop1.Rows(0)(0) Then
                         'So sánh độ dài 
                         Dim ID_lop_lt As Integer = 0
@@ -239,7 +248,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         ' Theory runs before practice so practice sections can point at a theory
                         ' section created in this same pass. With 2 theory sections, every
                         ' practice section links to the second.
-                        For k As Integer = 0 To So_lop_LT - 1
+                        For k As Integer = arrTH.Length To So_lop_LT - 1
                             'Add Lớp lý thuyết nữa
                             Dim mLopTC_LyThuyet As New ESS.Objects.ESSLopTinChi
                             mLopTC_LyThuyet.isThuc_hanh = False
@@ -397,10 +406,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             End If
 
                         Next
-                        ' Practice sections follow the same steps as theory. Their names are still
-                        ' counted against theory sections only, so a practice section takes the
-                        ' number after the existing theory sections with its stem.
-                        For p As Integer = 0 To So_lop_TH - 1
+                        ' Practice sections follow the same steps as theory. Their names are
+                        ' counted against every section with their stem, theory or practice, so
+                        ' each practice section takes the next free number.
+                        For p As Integer = arrLT.Length To So_lop_TH - 1
                             'Add lớp thực hành
                             Dim mLopTC_ThucHanh As New ESS.Objects.ESSLopTinChi
                             mLopTC_ThucHanh.isThuc_hanh = True
@@ -467,10 +476,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             End If
 
                             For iLop As Integer = 0 To dtLopTC.Rows.Count - 1
-                                If CBool(dtLopTC.Rows(iLop).Item("isThuc_hanh").ToString) = False Then 'chi tinh so len cho lop ly thuyet
-                                    If dtLopTC.Rows(iLop).Item("Ten_lop_hp").ToString.Contains(str_ktlop) Then
-                                        So_tt += 1
-                                    End If
+                                If dtLopTC.Rows(iLop).Item("Ten_lop_hp").ToString.Contains(str_ktlop) Then
+                                    So_tt += 1
                                 End If
                             Next
 
