@@ -223,10 +223,14 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     objMonTC.Tich_hop = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, idMon, "Tich_hop")), GetValueFromSource(ID_kh_mon, idMon, "Tich_hop"), 0)
                     objMonTC.Kiem_tra = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, idMon, "Kiem_tra")), GetValueFromSource(ID_kh_mon, idMon, "Kiem_tra"), 0)
 
-                    ' The returned ID is the subject-in-term that every section below is filed
-                    ' under.
+                    ' The period's existing subject record, else the returned ID of a new one, is
+                    ' the subject-in-term that every section below is filed under.
+                    If rowsMonCo_SoKeHoach.Length > 0 Then
+                        idMonTCNew = rowsMonCo_SoKeHoach(0)("ID_mon_tc")
+                    Else
                     idMonTCNew = objMonBLL.ThemMoi_ESSMonTinChi_CoSo(objMonTC)
                     ImportMonTinChi(objMonTC, dtMon_TC)
+                    End If
 
                     ' Build Lop TC
                     Dim rowsLT As DataRow() = dtLopTC.Select("ID_mon_tc='" & idMonTCNew & "' AND ID_lops LIKE '" & idLop & "'")
@@ -250,7 +254,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         If rowsLopLyThuyet.Length > 0 Then
                             ID_lop_tc_lt_old = rowsLopLyThuyet(0)("ID_lop_tc")
                         End If
-                        For A1 = 0 To So_Lop_Thuc_te_LT - 1
+                        For A1 = rowsLopLyThuyet.Length To So_Lop_Thuc_te_LT - 1
                             Dim lopTC_LT As New ESSLopTinChi()
                             lopTC_LT.isThuc_hanh = False
                             lopTC_LT.Tu_tuan = GetTu_tuan(idMon, idLop, dtGrid, _khTuan)
@@ -407,7 +411,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
                         ' Practice sections repeat the theory steps, then link to a theory section
                         ' after saving.
-                        For A2 = 0 To So_Top_Thuc_te_LT - 1
+                        For A2 = rows.Length To So_Top_Thuc_te_LT - 1
                             Dim lopTC_TH As New ESSLopTinChi()
                             lopTC_TH.isThuc_hanh = True
                             lopTC_TH.Tu_tuan = GetTu_tuan(idMon, idLop, dtGrid, _khTuan)
@@ -469,7 +473,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                 strCheck_TH = lopTC_TH.Ten_lop_hp.ToString.Replace("count", "")
                             End If
                             For K = 0 To dtLopTC.Rows.Count - 1
-                                If dtLopTC.Rows(K)("isThuc_hanh").ToString = False And dtLopTC.Rows(K)("Ten_lop_hp").ToString.Contains(strCheck_TH) Then
+                                If dtLopTC.Rows(K)("Ten_lop_hp").ToString.Contains(strCheck_TH) Then
                                     So_Lop_TH += 1
                                 End If
                             Next
