@@ -25,9 +25,9 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 ' unchanged.
                 For i = (dtLopDaTaoLopTinChi.Rows.Count - 1) To 0 Step -1
 
-                    ' Matches when the row's class id appears anywhere in the credit class's
-                    ' ID_lops text, and the subject ids are equal.
-                    d = mdtLop_tin_chi.Select("ID_mon=" & dtLopDaTaoLopTinChi.Rows(i).Item("ID_mon") & " AND ID_lops Like '%" & dtLopDaTaoLopTinChi.Rows(i).Item("ID_lop") & "%'")
+                    ' Matches when the row's class id is one of the ids in the credit class's
+                    ' ID_lops list, and the subject ids are equal.
+                    d = mdtLop_tin_chi.Select("ID_mon=" & dtLopDaTaoLopTinChi.Rows(i).Item("ID_mon") & " AND (',' + ID_lops + ',') Like '%," & dtLopDaTaoLopTinChi.Rows(i).Item("ID_lop") & ",%'")
                     'tim trong fiter co nam trong bảng table lop tin chi
                     If d.Length = 0 Then 'neu khong co thi bỏ môn đó đi.
                         dtLopDaTaoLopTinChi.Rows.Remove(dtLopDaTaoLopTinChi.Rows(i))
@@ -88,9 +88,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
     Private Sub barBoiMauCacMonDaCoDiem_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles barBoiMauCacMonDaCoDiem.ItemClick
         Try
             Dim dtLopDaCoDiem As DataTable = CType(grvDanhSach.DataSource, DataView).ToTable
-            ' Graded rows are filtered only when the credit-class table is loaded, even though the
-            ' query below does not use it.
-            If Not (IsNothing(mdtLop_tin_chi)) Then
+            ' Graded rows are filtered against the graded list queried below.
+            If Not (IsNothing(dtLopDaCoDiem)) Then
                 Dim i As Integer
                 Dim d() As DataRow
                 SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
@@ -165,8 +164,9 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     Next
                     dt.Rows.Add(dr)
                     dt.DefaultView.Sort = "ID_lop, ID_mon"
+                    Dim Ten_lop As Object = grvDanhSach.GetFocusedRow("Ten_lop")
                     grcDanhSach.DataSource = dt.DefaultView
-                    SaveLog(733, LoaiSuKien.Sua, gobjUser.UserName & " tách lớp " & grvDanhSach.GetFocusedRow("Ten_lop"))
+                    SaveLog(733, LoaiSuKien.Sua, gobjUser.UserName & " tách lớp " & Ten_lop)
 
                     If MessageBox.Show("Tách lớp thành công!! Khuyến nghị: Nên thực hiện bước tách lớp độc lập, khi tách xong toàn bộ các lớp cần tách! Bạn nên mở lại kế hoạch, để thực hiện rải tiến độ và kéo giáo viên, phòng học! Bạn muốn mở lại kế hoạch không ?", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         mkhMonCT = New ESS.Bussines.KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, mdsID_lops)
@@ -263,15 +263,17 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     Exit Sub
                 End If
             End If
-            ' The focused row is deleted first, then each selected row. A focused row that is also
-            ' selected is passed to the procedure a second time.
+            ' The focused row is deleted only when no row is selected; otherwise each selected row
+            ' is deleted.
             Dim ID_kh_mon As Integer = Me.grvDanhSach.GetFocusedDataRow("ID_kh_mon")
             Dim sqlPas(1) As SqlParameter
 
-            sqlPas(0) = New SqlParameter("@ID_kh_mon", ID_kh_mon)
-            sqlPas(1) = New SqlParameter("@Ky_dang_ky", mKy_dang_ky)
-            ESSConnect.Connect.ExecuteSP("PLAN_KeHoachMon_Delete_Also_LopTinChi", sqlPas)
-            SaveLog(733, LoaiSuKien.Xoa, gobjUser.UserName & " xóa môn " & Me.grvDanhSach.GetFocusedDataRow("Ten_mon"))
+            If dataChon.Rows.Count = 0 Then
+                sqlPas(0) = New SqlParameter("@ID_kh_mon", ID_kh_mon)
+                sqlPas(1) = New SqlParameter("@Ky_dang_ky", mKy_dang_ky)
+                ESSConnect.Connect.ExecuteSP("PLAN_KeHoachMon_Delete_Also_LopTinChi", sqlPas)
+                SaveLog(733, LoaiSuKien.Xoa, gobjUser.UserName & " xóa môn " & Me.grvDanhSach.GetFocusedDataRow("Ten_mon"))
+            End If
 
 
             For Each _row As DataRow In dataChon.Rows
@@ -332,6 +334,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 mkhMonCT = New ESS.Bussines.KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, mdsID_lops)
                 HienThiKeHoach()
             End If
+            frm.Dispose()
         Catch ex As Exception
 
         End Try
