@@ -19,7 +19,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
             Try
                 Dim id_lopx As Integer = grvDanhSach.GetFocusedRow()!ID_lop
-                Dim frmchonlop As New lorlaVia_ChonLops(id_lopx.ToString, mdsID_lops)
+                Using frmchonlop As New lorlaVia_ChonLops(id_lopx.ToString, mdsID_lops)
                 frmchonlop.ShowDialog()
                 ' Tag is true only when the user confirmed a selection.
                 If CBool(frmchonlop.Tag) Then
@@ -42,7 +42,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         Dim mKy_thu = -1
                         Dim mNien_khoa As String = ""
                         If CDbl(strid_lop) > 0 Then
-                            mNien_khoa = IIf(dtLop.Select("ID_lop='" & strid_lop & "'").Length > 0, dtLop.Select("ID_lop='" & strid_lop & "'")(0)("Nien_khoa"), "")
+                            mNien_khoa = If(dtLop.Select("ID_lop='" & strid_lop & "'").Length > 0, dtLop.Select("ID_lop='" & strid_lop & "'")(0)("Nien_khoa").ToString, "")
                         End If
                         If mNien_khoa <> "" Then
                             ' Term number within the curriculum: current term plus two per school
@@ -86,9 +86,11 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     mkhMonCT = New BLL.KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, mdsID_lops)
                     Me.HienThiKeHoach()
                 End If
+                End Using
             Catch ex As Exception
                 idlop = idlop
                 i = i
+                mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
             End Try
 
         Catch ex As Exception
