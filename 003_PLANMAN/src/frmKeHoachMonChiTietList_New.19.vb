@@ -68,7 +68,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 frm.ShowDialog()
                 ' Tag False means the options dialog was cancelled. Nothing has been shown or
                 ' written at this point.
-                If frm.Tag = False Then Return
+                If frm.Tag = False Then
+                    frm.Dispose()
+                    Return
+                End If
                 Dim cauHinh = New ESS.Objects.CaiDatChiaSuKien()
                 cauHinh.TaoLopTheoTinhChat = frm.rdTaoLopTheoTinhChat.Checked
                 cauHinh.ChiaTheoBoiTiet = frm.rdChiaTheoBoiTiet.Checked
@@ -78,6 +81,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 cauHinh.BoiSoTietLyThuyet = frm.nrBoiLyThuyet.Value
                 cauHinh.BoiSoTietThucHanh = frm.nrBoiThucHanh.Value
                 cauHinh.BoiSoTietChung = frm.nrBoiChung.Value
+                frm.Dispose()
                 ' The wait form opens before the period check. Every Exit Sub and Return after
                 ' this still passes through Finally, which closes it.
                 SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
@@ -156,10 +160,13 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 Dim lopTC_tuan = New ESSLopTinChi()
                 lopTC_tuan.Tu_tuan = GetTu_tuan(id_mon, id_lops, mtable, _khTuan)
                 lopTC_tuan.Den_tuan = GetDenTuan(id_mon, id_lops, mtable, _khTuan)
-                ' Both week bounds must be nonzero with the same sign. If they are not, no
+                ' An existing subject record for this subject and campus is reused. Otherwise
+                ' both week bounds must be nonzero with the same sign. If they are not, no
                 ' subject record is inserted and ID_mon_tc stays 0, so the lookups below run
                 ' with ID_mon_tc 0.
-                If lopTC_tuan.Tu_tuan * lopTC_tuan.Den_tuan > 0 Then
+                If rdTC_monTC.Length > 0 Then
+                    ID_mon_tc = rdTC_monTC(0)("ID_mon_tc")
+                ElseIf lopTC_tuan.Tu_tuan * lopTC_tuan.Den_tuan > 0 Then
                     Dim monTC = New ESSMonTinChi()
                     monTC.Ky_dang_ky = mKy_dang_ky
                     monTC.Ky_hieu_lop_tc = GetValueFromMon(id_mon, "Ky_hieu")
@@ -170,8 +177,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     monTC.Ly_thuyet = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, id_mon, "Ly_thuyet")), GetValueFromSource(ID_kh_mon, id_mon, "Ly_thuyet"), 0)
                     monTC.Thuc_hanh = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, id_mon, "Thuc_hanh")), GetValueFromSource(ID_kh_mon, id_mon, "Thuc_hanh"), 0)
                     monTC.ID_co_so = co_so
-                    ' This runs whenever the week range is valid, without checking table_monTC
-                    ' first. The returned ID keys every section created below.
+                    ' This runs only when table_monTC has no record for this subject and
+                    ' campus. The returned ID keys every section created below.
                     ID_mon_tc = mon_tinchi.ThemMoi_ESSMonTinChi(monTC)
                     monTC.ID_mon_tc = ID_mon_tc
                     ImportMonTinChi(monTC, table_monTC)
@@ -209,7 +216,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     End If
                     ' This loop creates theory sections, although its variable is named
                     ' so_lop_th.
-                    For so_lop_th = 0 To so_lop_LT - 1
+                    For so_lop_th = rdID_lop_tc_lt.Length To so_lop_LT - 1
                         Dim lopTC_LT = New ESSLopTinChi()
                         lopTC_LT.isThuc_hanh = False
                         lopTC_LT.Tu_tuan = GetTu_tuan(id_mon, id_lops, mtable, _khTuan)
@@ -374,8 +381,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
                     Next
                     ' The practice loop repeats the theory steps for numbering, capacity and
-                    ' naming. The name counting still reads only theory rows.
-                    For so_lop_th = 0 To so_top - 1
+                    ' naming. The name counting reads both theory and practice rows.
+                    For so_lop_th = rdID_lop_tc_th.Length To so_top - 1
                         Dim lopTC = New ESSLopTinChi()
                         lopTC.isThuc_hanh = True
                         lopTC.Tu_tuan = GetTu_tuan(id_mon, id_lops, mtable, _khTuan)
@@ -436,10 +443,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             Ten_lop_hp_current = lopTC.Ten_lop_hp.ToString.Replace("count", "")
                         End If
                         For i = 0 To table_LopTC.Rows.Count - 1
-                            If CBool(table_LopTC.Rows(i)("isThuc_hanh").ToString) = False Then
-                                If table_LopTC.Rows(i)("Ten_lop_hp").ToString.Contains(Ten_lop_hp_current) Then
-                                    so_tt_count += 1
-                                End If
+                            If table_LopTC.Rows(i)("Ten_lop_hp").ToString.Contains(Ten_lop_hp_current) Then
+                                so_tt_count += 1
                             End If
                         Next
                         If "BRILERIX".Split(",").Contains(gMa_truong) Then
