@@ -24,7 +24,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
     Private Sub btnCapNhapSoThucHanh_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnCapNhapSoThucHanh.ItemClick
         Try
-            Dim _ipNhom As Integer = InputBox("Nhập số tiết", "Nhập", grvDanhSach.GetFocusedDataRow("Ly_thuyet").ToString)
+            Dim _ipNhom As Integer = InputBox("Nhập số tiết", "Nhập", grvDanhSach.GetFocusedDataRow("Thuc_hanh").ToString)
             ' The cell is updated only after the database write, so the grid shows the value just
             ' saved.
             Connect.Execute("UPDATE PLAN_KehoachMon SET Thuc_hanh = " & _ipNhom & " WHERE ID_kh_mon = " & grvDanhSach.GetFocusedDataRow("ID_kh_mon"))
@@ -161,7 +161,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         End If
                     End If
                     ' Dữ liệu lớp ghép
-                    Dim LopGhepStr As String = dr("Lop_ghep")
+                    Dim LopGhepStr As String = Convert.ToString(dr("Lop_ghep"))
                     ' An empty Lop_ghep means no merged group. The row then counts as accepted
                     ' once its plan exists.
                     If LopGhepStr.Length > 0 Then
@@ -183,14 +183,14 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                     Dim _ID_kh_mon_k_MaTa As Integer = Connect.SelectTable(" INSERT INTO PLAN_KeHoachMon(Hoc_ky,Nam_hoc,ID_lop,ID_mon,Tong_so_tiet,Ly_thuyet,Thuc_hanh,So_hoc_trinh) " & _
                                                                                 " Select Hoc_ky, Nam_hoc, " & lstLopGhep(0)("ID_lop") & " AS ID_lop, ID_mon, Tong_so_tiet, Ly_thuyet, Thuc_hanh, So_hoc_trinh " & _
                                                                                 " FROM PLAN_KeHoachMon " & _
-                                                                                " WHERE ID_lop = " & _ID_lop & " AND ID_mon = " & _ID_mon & " SELECT @@IDENTITY", False, 300).Rows(0)(0)
+                                                                                " WHERE ID_kh_mon = " & _ID_kh_mon & " SELECT @@IDENTITY", False, 300).Rows(0)(0)
 
                                     ' Insert thông tin chi tiết
                                     Connect.Execute(" INSERT INTO PLAN_KehoachMonChiTiet(ID_kh_tuan,ID_kh_mon,So_tiet,So_tiet_ly_thuyet,So_tiet_thuc_hanh) " & _
                                                     " Select b.ID_kh_tuan, " & _ID_kh_mon_k_MaTa & " AS ID_kh_mon, b.So_tiet, b.So_tiet_ly_thuyet, b.So_tiet_thuc_hanh " & _
                                                     " FROM PLAN_KeHoachMon a JOIN " & _
                                                     " PLAN_KehoachMonChiTiet b ON b.ID_kh_mon = a.ID_kh_mon " & _
-                                                    " WHERE a.ID_lop = " & _ID_lop & " AND a.ID_mon = " & _ID_mon)
+                                                    " WHERE a.ID_kh_mon = " & _ID_kh_mon)
                                     ' Add vào danh sách key chính
                                     strListID_KH_MON = strListID_KH_MON & _ID_kh_mon_k_MaTa & ","
 
@@ -333,7 +333,7 @@ RowError:
 
     Private Sub btnCapNhapSoLopTH_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnCapNhapSoLopTH.ItemClick
         Try
-            Dim _ipNhom As Integer = InputBox("Nhập số lớp", "Nhập", grvDanhSach.GetFocusedDataRow("Ly_thuyet").ToString)
+            Dim _ipNhom As Integer = InputBox("Nhập số lớp", "Nhập", grvDanhSach.GetFocusedDataRow("So_top").ToString)
             Connect.Execute("UPDATE PLAN_KehoachMon SET So_top = " & _ipNhom & " WHERE ID_kh_mon = " & grvDanhSach.GetFocusedDataRow("ID_kh_mon"))
             grvDanhSach.SetRowCellValue(grvDanhSach.FocusedRowHandle, "So_top", _ipNhom)
         Catch ex As Exception
