@@ -16,8 +16,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
     Private Sub btnSaoChepKeHoachMon_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnSaoChepKeHoachMon.ItemClick
         Try
-            ' With no focused row this throws, and the empty catch ends the handler without a
-            ' message.
+            ' With no focused row this throws, and the catch shows the error message.
             Dim ID_mon As Integer = grvDanhSach.GetFocusedDataRow()("ID_mon")
             Dim ID_lop As Integer = grvDanhSach.GetFocusedDataRow()("ID_lop")
             ' Working on a copy keeps the row removal off the table bound to the grid.
@@ -55,7 +54,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 End If
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -95,7 +94,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -128,7 +127,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -313,10 +312,19 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                 KqRow("Ten_lop_ghep") = dtKhMonOne("Ten_lop_ghep")
                             End If
                         Else
-                            ' When a row for this subject and class already exists, the loop below
-                            ' writes this plan's week hours onto that same row, overwriting
-                            ' earlier values, before the So_lop search runs.
-                            KqRow = rowKqs(0)
+                            ' When a row for this subject and class already exists, this plan starts
+                            ' from a copy of it with its own plan, teacher, room and session and
+                            ' empty week cells.
+                            KqRow = dtKeHoachGiangDay.NewRow()
+                            KqRow.ItemArray = rowKqs(0).ItemArray
+                            For j As Integer = 0 To dtKeHoachTuan.Rows.Count - 1
+                                KqRow("T_" & dtKeHoachTuan.Rows(j)("ID_kh_tuan").ToString()) = DBNull.Value
+                            Next
+                            For Each c As String In {"ID_kh_mon", "Tong_tiet", "Ma_cb", "Ho_ten", "So_phong", "Ca_hoc"}
+                                KqRow(c) = dtKhMonOne(c)
+                            Next
+                            KqRow("Co_so") = dtKhMonOne("Ma_co_so")
+                            KqRow("So_lop") = 1
                         End If
                         Dim strFind As String = "ID_mon='" & dtKhMonOne("ID_mon").ToString() & "' AND ID_lop='" & dtKhMonOne("ID_lop").ToString() & "'"
 
@@ -329,14 +337,15 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                 KqRow("T_" & id_kh_tuan.ToString()) = rowKhTuans(l)("Tong_tiet").ToString()
                                 strFind = strFind & " AND T_" + id_kh_tuan.ToString() + " ='" & rowKhTuans(l)("Tong_tiet").ToString() + "'"
                             Next
+                            If rowKhTuans.Length = 0 Then strFind = strFind & " AND T_" & id_kh_tuan.ToString() & " IS NULL"
                         Next
-                        ' strFind requires the same subject, class and every week value just
-                        ' written, so for an existing key it matches rows holding those week
-                        ' values; only then is So_lop incremented.
+                        ' strFind requires the same subject, class and every week value of this
+                        ' plan, and no hours in its other weeks, so for an existing key it matches
+                        ' rows holding those week values; only then is So_lop incremented.
                         Dim rowKtras As DataRow() = dtKeHoachGiangDay.Select(strFind)
-                        ' A new row is added only here, after its week columns are filled;
-                        ' rowKtras is only consulted for keys that already had a row.
-                        If rowKqs.Length = 0 Then
+                        ' A new row is added only here, after its week columns are filled; a plan
+                        ' of an existing key that matches no row is added as its own row.
+                        If rowKqs.Length = 0 OrElse rowKtras.Length = 0 Then
                             dtKeHoachGiangDay.Rows.Add(KqRow)
                         Else
                             If rowKtras.Length > 0 Then
@@ -354,7 +363,6 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 PrintXtraReport(rpt)
             End If
         Catch ex As Exception
-            ' Unlike the other handlers here, this one reports the error to the user.
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
