@@ -83,9 +83,9 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     For Each rKeHoachMon As DataRow In dtKeHoachMonHocKy.Rows
 
                         Dim Id_kh_mon As Integer = rKeHoachMon("ID_kh_mon")
-                        ' A plan for a subject and class that already has a row reuses that row
-                        ' instead of adding one; the values go into the filter in quotes because
-                        ' every column here is a String.
+                        ' A plan for a subject and class that already has a row starts from a copy
+                        ' of that row; the values go into the filter in quotes because every
+                        ' column here is a String.
                         Dim dtExist = dtKHMTKBM.Select("ID_mon='" & rKeHoachMon("ID_mon").ToString() & "' AND ID_lop='" & rKeHoachMon("ID_lop") & "'")
                         Dim r_kmth As DataRow
                         If dtExist.Length = 0 Then
@@ -120,7 +120,16 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                 r_kmth("Tieu_de_ten_khoa") = "KHOA " & rKeHoachMon("Ten_khoa").ToUpper()
                             End If
                         Else
-                            r_kmth = dtExist(0)
+                            r_kmth = dtKHMTKBM.NewRow
+                            r_kmth.ItemArray = dtExist(0).ItemArray
+                            For j As Integer = 0 To dtKeHoachTuan.Rows.Count - 1
+                                r_kmth("T_" & dtKeHoachTuan.Rows(j)("ID_kh_tuan").ToString()) = DBNull.Value
+                            Next
+                            For Each c As String In {"ID_kh_mon", "Tong_tiet", "Ma_cb", "Ho_ten", "So_phong", "Ca_hoc"}
+                                r_kmth(c) = rKeHoachMon(c)
+                            Next
+                            r_kmth("Co_so") = rKeHoachMon("Ma_co_so")
+                            r_kmth("So_lop") = 1
                         End If
                         Dim currentKmth = "ID_mon='" & rKeHoachMon("ID_mon").ToString() & "' AND ID_lop='" & rKeHoachMon("ID_lop").ToString() & "'"
 
@@ -133,14 +142,15 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                 r_kmth("T_" & Id_kh_tuan.ToString()) = drr(k)("Tong_tiet").ToString()
                                 currentKmth = currentKmth & " AND T_" & Id_kh_tuan.ToString() & " ='" & drr(k)("Tong_tiet").ToString() & "'"
                             Next
+                            If drr.Length = 0 Then currentKmth = currentKmth & " AND T_" & Id_kh_tuan.ToString() & " IS NULL"
                         Next
                         ' When a row already exists, this filter can only match rows whose hours
-                        ' equal this plan's hours in every week where the plan has hours; weeks
-                        ' without hours are not in the filter.
+                        ' equal this plan's hours in every week where the plan has hours and that
+                        ' have none in its other weeks.
                         Dim element = dtKHMTKBM.Select(currentKmth)
-                        ' Only a new row is added. For an existing row, the week cells above have
-                        ' already been overwritten with this plan's hours.
-                        If dtExist.Length = 0 Then
+                        ' A new subject and class, or a plan that matches no row, adds its row.
+                        ' An existing row keeps the week hours of the plan that created it.
+                        If dtExist.Length = 0 OrElse element.Length = 0 Then
                             dtKHMTKBM.Rows.Add(r_kmth)
                         Else
                             If element.Length > 0 Then
