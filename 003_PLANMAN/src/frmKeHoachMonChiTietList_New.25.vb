@@ -38,8 +38,9 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 Call Thongbao("Chức năng này chỉ dùng cho quản trị", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
-            ' Any error ends the loop without a message; this still closes the wait form.
+            ' Any error ends the loop with a message; this still closes the wait form.
             SplashScreenManager.CloseForm(False)
         End Try
 
@@ -90,13 +91,13 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     Dim id_lops As String = dr("ID_lops")
                     Dim drSK As DataRow()
                     If id_lops <> "" Then
-                        ' ID_lops is tested as text containing the selected class id or its class
+                        ' ID_lops is tested as a list holding the selected class id or its class
                         ' list, so several credit classes of the same subject can match one
                         ' selected row.
-                        drSK = dtAll_LopMon.Select("ID_mon = " & id_mon & " AND (ID_lops Like '%" & id_lop_tc & "%' OR ID_lops Like '%" & id_lops & "%')")
+                        drSK = dtAll_LopMon.Select("ID_mon = " & id_mon & " AND ((',' + ID_lops + ',') Like '%," & id_lop_tc & ",%' OR (',' + ID_lops + ',') Like '%," & id_lops & ",%')")
 
                     Else
-                        drSK = dtAll_LopMon.Select("ID_mon = " & id_mon & " AND (ID_lops Like '%" & id_lop_tc & "%')")
+                        drSK = dtAll_LopMon.Select("ID_mon = " & id_mon & " AND ((',' + ID_lops + ',') Like '%," & id_lop_tc & ",%')")
 
                     End If
 
@@ -131,7 +132,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                 End If
                                 Dim tongsotietTemp As Integer = 0
                                 ' so tiet mac dinh te vong for 
-                                Dim so_tiet As Integer = Fix(tongsotiet / so_su_kien_can_tao)
+                                Dim so_tiet As Integer = If(so_su_kien_can_tao > 0, Fix(tongsotiet / so_su_kien_can_tao), 0)
 
                                 'Lay danh sach su kien cua giai doan nay da tao de kiem tra
                                 Dim drSelectSK As DataRow() = dtAll_SuKien.Select("ID_lop_tc = " & id_lop & " AND Tu_tuan = " & gd.Tu_tuan & " AND Den_tuan = " & gd.Den_tuan)
@@ -279,9 +280,9 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     If id_lops <> "" Then
                         ' Unlike generation, classes are also matched through the same plan row id
                         ' in ID_kh_mon.
-                        drSK = dtAll_LopMon.Select("ID_mon = " & id_mon & " AND (ID_lops Like '%" & id_lop_tc & "%' OR ID_lops Like '%" & id_lops & "%' OR ID_kh_mon = '" & id_kh_mon & "')")
+                        drSK = dtAll_LopMon.Select("ID_mon = " & id_mon & " AND ((',' + ID_lops + ',') Like '%," & id_lop_tc & ",%' OR (',' + ID_lops + ',') Like '%," & id_lops & ",%' OR ID_kh_mon = '" & id_kh_mon & "')")
                     Else
-                        drSK = dtAll_LopMon.Select("ID_mon = " & id_mon & " AND (ID_lops Like '%" & id_lop_tc & "%' OR ID_kh_mon = '" & id_kh_mon & "')")
+                        drSK = dtAll_LopMon.Select("ID_mon = " & id_mon & " AND ((',' + ID_lops + ',') Like '%," & id_lop_tc & ",%' OR ID_kh_mon = '" & id_kh_mon & "')")
                     End If
 
                     For l As Integer = 0 To drSK.Count - 1
@@ -324,7 +325,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
     'Giao vien chu nhiem duoc update cho tat ca su kien cua tat ca lop
     Private Sub UpdateGiaoVienChoLopTinChiSuKien(ByVal dr As DataRow)
         ' Copies the homeroom teacher onto every event and onto the class itself, for each class
-        ' of the same subject matched below. Any error is ignored.
+        ' of the same subject matched below. Any error is shown in a message.
         Try
             Dim id_lop As Integer
             Dim id_mon As Integer
@@ -383,14 +384,14 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                  )
             Next
         Catch ex As Exception
-
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
     'Sub to update su kien cho lop chi dinh - khac voi su kien cua lop duoc tao theo giai doan cua ke hoach
     Private Sub UpdatePhongHocChoLopTinChiSuKien(ByVal dr As DataRow)
         ' Copies the chosen room onto the events and the class of each matched class of the same
-        ' subject. Any error is ignored.
+        ' subject. Any error is shown in a message.
         Try
             Dim id_lop As Integer
             Dim id_mon As Integer
@@ -449,7 +450,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                  )
             Next
         Catch ex As Exception
-
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
