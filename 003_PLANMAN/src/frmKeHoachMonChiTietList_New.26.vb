@@ -124,6 +124,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     ' The returned ID is the new subject-credit row. Sections are only repointed
                     ' when it is greater than 0.
                     IDMonTinChiMoi = objBus.ThemMoi_ESSMonTinChi(objTC)
+                    If IDMonTinChiMoi <= 0 Then
+                        Thongbao("Không thêm được môn tín chỉ mới, chưa chuyển lớp tín chỉ nào", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                        Exit Sub
+                    End If
                     objTC.ID_mon_tc = IDMonTinChiMoi
                     ImportMonTinChi(objTC, tbMTC)
                     'End import
@@ -243,13 +247,13 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 If frm.Tag IsNot Nothing Then
                     Dim tbResult As DataTable = CType(frm.Tag, DataTable)
                     ' Trang_thai records one outcome per class and is exported to Excel at the
-                    ' end. A class whose subject-credit insert returns 0 or less keeps an empty
+                    ' end. A class whose subject-credit insert returns 0 or less gets an error
                     ' status.
                     If Not tbResult.Columns.Contains("Trang_thai") Then
                         tbResult.Columns.Add("Trang_thai")
                     End If
                     ' One snapshot of the grid is taken for the whole loop.
-                    Dim tbSource As DataTable = CType(grvDanhSach.DataSource, DataView).ToTable
+                    Dim tbSource As DataTable = CType(grvDanhSach.DataSource, DataView).Table
                     Dim queryKeHoach As New ThoiKhoaBieu_OISP(mKy_dang_ky, mTu_tuan, mDen_tuan, 0, True)
                     Dim MTCBus As MonTinChi_Bussines = New MonTinChi_Bussines()
 
@@ -313,10 +317,9 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             Continue For
                         End Try
 
-                        ' tbSource was copied from the grid before the loop, so it still shows the
-                        ' old subject after the plan update above. Because ToTable keeps the
-                        ' view's filter, a class hidden by the filters gets "not in plan" here
-                        ' even though its curriculum, plan and marks were already switched.
+                        ' tbSource was read from the grid before the loop, so it still shows the
+                        ' old subject after the plan update above. It is the view's whole table,
+                        ' so a class hidden by the filters is still found here.
                         Dim ketquaFind_KeHoachMon() As DataRow = tbSource.Select("ID_lop = " & id_lop & " And ID_mon = " & id_mon_cu)
                         If ketquaFind_KeHoachMon.Length > 0 Then
                             Dim id_lops As String = CStr(ketquaFind_KeHoachMon(0)("ID_lops"))
@@ -369,6 +372,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             objTC.ID_co_so = CInt(id_co_so)
 
                             IDMonTinChiMoi = MTCBus.ThemMoi_ESSMonTinChi(objTC)
+                            If IDMonTinChiMoi <= 0 Then
+                                dr("Trang_thai") = "Lỗi quá trình thêm môn tín chỉ mới"
+                                Continue For
+                            End If
                             objTC.ID_mon_tc = IDMonTinChiMoi
                             ImportMonTinChi(objTC, tbMTC)
                             'End import
