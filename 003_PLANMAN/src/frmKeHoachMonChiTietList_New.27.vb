@@ -62,12 +62,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     Dim iTu_tuan As Integer = IIf(IsNumeric(rowDot(0)("Tu_tuan")), rowDot(0)("Tu_tuan"), 0)
                     Dim iDen_tuan As Integer = IIf(IsNumeric(rowDot(0)("Den_tuan")), rowDot(0)("Den_tuan"), 0)
 
-                    ' The week range only ever widens across period changes. For example, a range
-                    ' of 3–15 followed by a period of 1–20 becomes 1–20, and a later period of
-                    ' 5–10 leaves it at 1–20.
-                    If iTu_tuan < mTu_tuan Then mTu_tuan = iTu_tuan
+                    ' The week range is set to the chosen period's range on every period change.
+                    mTu_tuan = iTu_tuan
 
-                    If iDen_tuan > mDen_tuan Then mDen_tuan = iDen_tuan
+                    mDen_tuan = iDen_tuan
                 Else
                     ' If no row matches the period, the range resets to 0–0 instead of widening.
                     mTu_tuan = 0
@@ -120,7 +118,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
             ' This is reset on every period change, after the plan is shown.
             mdtLopDaTaoLopTinChi = Nothing
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -155,7 +153,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 Call SetColInGridView()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -190,7 +188,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 End If
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -209,6 +207,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 SplashScreenManager.Default.SetWaitFormCaption("Loading ...")
                 SplashScreenManager.Default.SetWaitFormDescription("Đang khởi tạo dữ liệu ...")
                 Dim countMon As Integer = 0
+                Dim loiDong As String = ""
 
                 For idx = 0 To dv.Count - 1
                     SplashScreenManager.Default.SetWaitFormDescription("Tiến độ: " & idx + 1 & " / " & dv.Count & vbCrLf & "Số môn có sự thay đổi: " & countMon)
@@ -237,10 +236,14 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             countMon += 1
                         End If
                     Catch ex As Exception
-
+                        loiDong &= vbCrLf & (idx + 1) & ": " & ex.Message
                     End Try
                 Next
-                MessageBox.Show("Hoàn thành", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                If loiDong <> "" Then
+                    MessageBox.Show("Có dòng không cập nhật được:" & loiDong, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Else
+                    MessageBox.Show("Hoàn thành", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
             End If
 
         Catch ex As Exception
@@ -261,6 +264,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 SplashScreenManager.Default.SetWaitFormCaption("Loading ...")
                 SplashScreenManager.Default.SetWaitFormDescription("Đang khởi tạo dữ liệu ...")
                 Dim countMon As Integer = 0
+                Dim loiDong As String = ""
 
                 ' This mirrors the theory-hours update, but reads and writes Thuc_hanh.
                 For idx = 0 To dv.Count - 1
@@ -285,10 +289,14 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             countMon += 1
                         End If
                     Catch ex As Exception
-
+                        loiDong &= vbCrLf & (idx + 1) & ": " & ex.Message
                     End Try
                 Next
-                MessageBox.Show("Hoàn thành", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                If loiDong <> "" Then
+                    MessageBox.Show("Có dòng không cập nhật được:" & loiDong, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Else
+                    MessageBox.Show("Hoàn thành", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
             End If
 
         Catch ex As Exception
