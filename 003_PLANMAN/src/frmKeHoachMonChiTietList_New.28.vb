@@ -167,6 +167,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
 				End If
 			End If
 		Catch ex As Exception
+			isUpdatingCellValue = True
+			grvDanhSach.SetRowCellValue(e.RowHandle, e.Column.FieldName, previousCellValue)
+			isUpdatingCellValue = False
+			Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 		Finally
 		End Try
 	End Sub
