@@ -107,8 +107,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
             End If
             FillDot()
             ' This stays False for the whole reload so the toggle handler ignores events. An
-            ' exception swallowed below leaves it False, and the toggle then does nothing until a
-            ' reload succeeds.
+            ' exception below is reported and sets it back to True.
             mloader = False
 
             mkhMonCT.Load_PLAN_KeHoachKy(mHoc_ky, mNam_hoc, mTu_tuan, mDen_tuan)
@@ -149,7 +148,9 @@ WHERE c.ID_kh = {mID_kh}", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             mloader = True
 
         Catch ex As Exception
-
+            mloader = True
+            Thongbao(ex.Message, MsgBoxStyle.Information,
+                              "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub grvDanhSach_RowCellClick(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles grvDanhSach.RowCellClick
@@ -192,7 +193,10 @@ WHERE c.ID_kh = {mID_kh}", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             Dim fCaiDatSuKien = New lorlaVia_TuyChonTietKhiGenSuKien()
             fCaiDatSuKien.ShowDialog()
             ' A False Tag means the event settings dialog was cancelled.
-            If fCaiDatSuKien.Tag = False Then Return
+            If fCaiDatSuKien.Tag = False Then
+                fCaiDatSuKien.Dispose()
+                Return
+            End If
 
             Dim caiDatSuKien = New CaiDatChiaSuKien()
             caiDatSuKien.TaoLopTheoTinhChat = fCaiDatSuKien.rdTaoLopTheoTinhChat.Checked
@@ -204,6 +208,7 @@ WHERE c.ID_kh = {mID_kh}", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             caiDatSuKien.BoiSoTietLyThuyet = Convert.ToInt32(fCaiDatSuKien.nrBoiLyThuyet.Value)
             caiDatSuKien.BoiSoTietThucHanh = Convert.ToInt32(fCaiDatSuKien.nrBoiThucHanh.Value)
             caiDatSuKien.BoiSoTietChung = Convert.ToInt32(fCaiDatSuKien.nrBoiChung.Value)
+            fCaiDatSuKien.Dispose()
 
 
             SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
@@ -244,11 +249,11 @@ WHERE c.ID_kh = {mID_kh}", False, CacheConnect.CacheExpiryTime.FiveMinutes)
                 Dim rowLopTc As DataRow()
 
                 If idLops <> "" Then
-                    ' This matches credit classes of the same subject whose ID_lops text contains
-                    ' the class id or the row's ID_lops, or that share its ID_kh_mon.
-                    rowLopTc = dtLopTc.Select($"ID_mon = {idMon} AND (ID_lops Like '%{idLop}%' OR ID_lops Like '%{idLops}%' OR ID_kh_mon = '{idKhMon}')")
+                    ' This matches credit classes of the same subject whose ID_lops list holds the
+                    ' class id or the row's ID_lops, or that share its ID_kh_mon.
+                    rowLopTc = dtLopTc.Select($"ID_mon = {idMon} AND ((',' + ID_lops + ',') Like '%,{idLop},%' OR (',' + ID_lops + ',') Like '%,{idLops},%' OR ID_kh_mon = '{idKhMon}')")
                 Else
-                    rowLopTc = dtLopTc.Select($"ID_mon = {idMon} AND (ID_lops Like '%{idLop}%' OR ID_kh_mon = '{idKhMon}')")
+                    rowLopTc = dtLopTc.Select($"ID_mon = {idMon} AND ((',' + ID_lops + ',') Like '%,{idLop},%' OR ID_kh_mon = '{idKhMon}')")
                 End If
 
                 For i = 0 To rowLopTc.Count - 1
@@ -380,7 +385,8 @@ WHERE c.ID_kh = {mID_kh}", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             ' already open.
             If mHoc_ky > 0 And mNam_hoc <> "" Then btnTaiLaiDuLieu_ItemClick(Nothing, Nothing)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information,
+                              "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
