@@ -45,9 +45,9 @@ Partial Public Class frmKeHoachMonChiTietList_New
         ' status 0 or 4.
         mdtLopPhamVi = Connect.SelectTable("SELECT l.ID_lop, l.Ten_lop, COUNT(ds.ID_sv) AS So_luong 
 FROM STU_Lop l LEFT JOIN 
-STU_DanhSach ds ON l.ID_lop = ds.ID_lop LEFT JOIN 
+STU_DanhSach ds ON l.ID_lop = ds.ID_lop AND ds.Trang_thai IN (0,4) LEFT JOIN 
 STU_HoSoSinhVien hs ON hs.ID_sv = ds.ID_sv 
-WHERE l.Ra_truong = 0 AND ds.Trang_thai IN (0,4) 
+WHERE l.Ra_truong = 0 
 GROUP BY l.ID_lop, l.Ten_lop", True, CacheConnect.CacheExpiryTime.None)
         mLoaiTiet = Connect.SelectTable("SELECT * FROM dmLoaiTiet", True, CacheConnect.CacheExpiryTime.None)
         grcGiaoVien.DataSource = mdtGiaoVienMain
@@ -124,8 +124,8 @@ GROUP BY l.ID_lop, l.Ten_lop", True, CacheConnect.CacheExpiryTime.None)
             For Each dr1 As DataRow In dt.Rows
                 Dim _id As Integer = dr1("ID_kh_mon")
                 Dim selectMon As DataRow()
-                ' Rows are grouped per subject and major. Only the first plan for each pair adds a
-                ' row; later plans can only raise So_lop on an existing row.
+                ' Rows are grouped per subject and major. A later plan for a pair raises So_lop on
+                ' a row with the same weeks, or else adds its own row.
                 selectMon = dtInitFull.Select("ID_mon='" & dr1("ID_mon").ToString() & "' AND ID_chuyen_nganh='" & dr1("ID_chuyen_nganh") & "'")
                 Dim dr As DataRow
                 If selectMon.Length = 0 Then
@@ -146,7 +146,11 @@ GROUP BY l.ID_lop, l.Ten_lop", True, CacheConnect.CacheExpiryTime.None)
                     dr("Ho_ten") = dr1("Ho_ten")
                     dr("So_phong") = dr1("So_phong")
                 Else
-                    dr = selectMon(0)
+                    dr = dtInitFull.NewRow
+                    For Each c As String In {"Khoa_hoc", "Ten_mon", "ID_mon", "ID_chuyen_nganh", "Chuyen_nganh", "ID_lop", "ID_kh_mon", "Ky_hieu", "Tin_chi", "Tong_tiet", "Ten_lop", "Ma_cb", "Ho_ten", "So_phong"}
+                        dr(c) = dr1(c)
+                    Next
+                    dr("So_lop") = 1
                 End If
                 Dim trieukien As String = "ID_mon='" & dr1("ID_mon").ToString() & "' AND ID_chuyen_nganh='" & dr1("ID_chuyen_nganh").ToString() & "'"
                 Dim dt_sel As DataRow()
@@ -165,14 +169,15 @@ GROUP BY l.ID_lop, l.Ten_lop", True, CacheConnect.CacheExpiryTime.None)
                         ' identical row.
                         trieukien = trieukien & " AND T_" & _idtuan.ToString() & " ='" & rowstlieu(ct)("Tong_tiet").ToString() & "'"
                     Next
+                    If rowstlieu.Length = 0 Then trieukien = trieukien & " AND T_" & _idtuan.ToString() & " IS NULL"
                 Next
 
                 ' A later plan counts as another class only if a row for the same subject and
-                ' major has the same hours in every week where this plan has hours. Otherwise
-                ' So_lop is left unchanged.
+                ' major has the same hours in every week and no hours where this plan has none.
+                ' Otherwise the plan adds its own row.
                 dt_sel = dtInitFull.Select(trieukien)
 
-                If selectMon.Length = 0 Then
+                If selectMon.Length = 0 OrElse dt_sel.Length = 0 Then
                     dtInitFull.Rows.Add(dr)
                 Else
                     If (dt_sel.Length > 0) Then
@@ -193,8 +198,9 @@ GROUP BY l.ID_lop, l.Ten_lop", True, CacheConnect.CacheExpiryTime.None)
     Private Sub frmKeHoachMonChiTiet_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' The gradient runs vertically across the whole form, from gBgColor1 at the top to
         ' gBgColor2 at the bottom.
-        Dim brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        Using brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
 End Class
