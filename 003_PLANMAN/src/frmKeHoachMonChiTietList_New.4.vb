@@ -43,6 +43,7 @@ WHERE b.ID_kh IN (" & mID_kh & ") "
                 mkhMonCT = New Bussines.KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, mdsID_lops)
                 HienThiKeHoach()
             End If
+            objFrm.Dispose()
 
 
     End Sub
@@ -453,7 +454,7 @@ WHERE b.ID_kh IN (" & mID_kh & ") "
             Dim objFrmCLD1_New As frmLayHocPhan_TheoCTrDT_Ky_KeHoachMon = New frmLayHocPhan_TheoCTrDT_Ky_KeHoachMon()
             objFrmCLD1_New.ShowDialog(mHoc_ky, mNam_hoc)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -462,7 +463,7 @@ WHERE b.ID_kh IN (" & mID_kh & ") "
             Dim objFrm_XepTuDong As frmXepKeHoachTuDong = New frmXepKeHoachTuDong()
             objFrm_XepTuDong.ShowDialog(mHoc_ky, mNam_hoc)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
