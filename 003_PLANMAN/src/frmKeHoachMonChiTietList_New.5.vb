@@ -28,6 +28,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 dsDetail.Rows(i)("Tong_tiet") = dsDetail.Rows(i)("Ly_thuyet")
             End If
             If (dsDetail.Rows(i)("Thuc_hanh").ToString <> "") Then
+                If IsDBNull(dsDetail.Rows(i)("Tong_tiet")) Then dsDetail.Rows(i)("Tong_tiet") = 0
                 dsDetail.Rows(i)("Tong_tiet") += dsDetail.Rows(i)("Thuc_hanh")
             End If
         Next
@@ -117,7 +118,9 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
             End If
         Catch ex As Exception
-
+            RemoveHandler grvDanhSach.CellValueChanged, AddressOf grvDanhSach_CellValueChanged
+            AddHandler grvDanhSach.CellValueChanged, AddressOf grvDanhSach_CellValueChanged
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -285,6 +288,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
             ' Any failure while deleting is shown to the user as a message instead of being
             ' thrown.
             Thongbao(ex1.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            RemoveHandler grvDanhSach.CellValueChanged, AddressOf grvDanhSach_CellValueChanged
+            AddHandler grvDanhSach.CellValueChanged, AddressOf grvDanhSach_CellValueChanged
         Finally
 
         End Try
