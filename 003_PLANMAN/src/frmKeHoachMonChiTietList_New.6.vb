@@ -89,9 +89,16 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 mkhMonCT = New ESS.Bussines.KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, mdsID_lops)
                 HienThiKeHoach()
             End If
+            lorlaVia_ChonLop.Dispose()
         Catch ex As Exception
             a = a
             b = b
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
+            Try
+                mkhMonCT = New ESS.Bussines.KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, mdsID_lops)
+                HienThiKeHoach()
+            Catch
+            End Try
         End Try
     End Sub
 
@@ -266,11 +273,11 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             ' This update applies only to the first teacher slot.
                             If Not IsNothing(mdtLop_tin_chi) And "Ma_cb,Ho_ten".Split(",").Contains(hitInfo.Column.FieldName) Then
                                 ' A credit class counts as matching when it has the same course
-                                ' and its ID_lops text contains this class ID.
-                                Dim drLopTinChis As DataRow() = mdtLop_tin_chi.Select(String.Format("ID_mon = {0} AND ID_lops Like '%{1}%'", grvDanhSach.GetRowCellValue(vRow, "ID_mon"), grvDanhSach.GetRowCellValue(vRow, "ID_lop")))
+                                ' and its ID_lops list contains this class ID.
+                                Dim drLopTinChis As DataRow() = mdtLop_tin_chi.Select(String.Format("ID_mon = {0} AND (',' + ID_lops + ',') Like '%,{1},%'", grvDanhSach.GetRowCellValue(vRow, "ID_mon"), grvDanhSach.GetRowCellValue(vRow, "ID_lop")))
                                 If drLopTinChis.Length > 0 Then
                                     If MessageBox.Show("Bạn vừa kéo giáo viên! Bạn có muốn cập nhật lại các lịch học của lớp này theo giáo viên vừa kéo ?" & vbCrLf & "Nhấn Yes để update, sẽ tiến hành kiểm tra, nếu đã có lịch học sẽ update theo!", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                                        UpdateGiaoVienChoLopTinChiSuKien(grvDanhSach.GetFocusedDataRow())
+                                        UpdateGiaoVienChoLopTinChiSuKien(grvDanhSach.GetDataRow(vRow))
                                     End If
                                 End If
                             End If
@@ -297,7 +304,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         End If
                         ' Merged classes receive the same room, written both to the grid and to
                         ' storage.
-                        If ID_lop_ghep > 0 Then
+                        If ID_lop_ghep > 0 AndAlso FieldNames.ToLower = "so_phong" Then
                             Dim dt As DataView = grvDanhSach.DataSource
                             For i = 0 To dt.Count - 1
                                 If dt(i).Item("ID_lop_ghep") = ID_lop_ghep Then
@@ -315,10 +322,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
                         If mKy_dang_ky > 0 Or IsNumeric(luDot.EditValue) Then
                             If Not IsNothing(mdtLop_tin_chi) Then
-                                Dim drLopTinChis As DataRow() = mdtLop_tin_chi.Select(String.Format("ID_mon = {0} AND ID_lops Like '%{1}%'", grvDanhSach.GetRowCellValue(vRow, "ID_mon"), grvDanhSach.GetRowCellValue(vRow, "ID_lop")))
+                                Dim drLopTinChis As DataRow() = mdtLop_tin_chi.Select(String.Format("ID_mon = {0} AND (',' + ID_lops + ',') Like '%,{1},%'", grvDanhSach.GetRowCellValue(vRow, "ID_mon"), grvDanhSach.GetRowCellValue(vRow, "ID_lop")))
                                 If drLopTinChis.Length > 0 Then
                                     If MessageBox.Show("Bạn vừa kéo phòng học! Bạn có muốn cập nhật lại các lịch học của lớp này theo phòng học vừa kéo ?" & vbCrLf & "Nhấn Yes để update, sẽ tiến hành kiểm tra, nếu đã có lịch học sẽ update theo!", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                                        UpdatePhongHocChoLopTinChiSuKien(grvDanhSach.GetFocusedDataRow())
+                                        UpdatePhongHocChoLopTinChiSuKien(grvDanhSach.GetDataRow(vRow))
                                     End If
                                 End If
                             End If
