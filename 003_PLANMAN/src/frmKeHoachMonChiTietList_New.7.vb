@@ -144,10 +144,11 @@ Partial Public Class frmKeHoachMonChiTietList_New
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
 
-            ' Runs even when loading fails, so the wait form always closes. The empty Catch above
-            ' discards any error, and the pane keeps its previous data.
+            ' Runs even when loading fails, so the wait form always closes. The Catch above
+            ' reports any error, and the pane keeps its previous data.
             SplashScreenManager.CloseForm(False)
         End Try
 
@@ -169,6 +170,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 grvGiaoVien.ExpandAllGroups()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
