@@ -38,9 +38,9 @@ Partial Public Class frmKeHoachMonChiTietList_New
             LuuKeHoach("Lưu kế hoạch thành công, bắt đầu tạo tự động ?")
             _khTuan = New KeHoachTuan_BLL(mID_kh, mTu_tuan, mDen_tuan)
             'Load thông tin lớp tín chỉ học của ky
-            Dim dtMonTinChi As DataTable = Connect.SelectTable("Select ID_mon_tc,Ky_dang_ky,ID_mon,So_tin_chi,Ky_hieu_lop_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=" & mKy_dang_ky, False, 300)
+            Dim dtMonTinChi As DataTable = Connect.SelectTable("Select ID_mon_tc,Ky_dang_ky,ID_mon,So_tin_chi,Ky_hieu_lop_tc,ID_co_so_dao_tao FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=" & mKy_dang_ky, False, 300)
 
-            Dim QUERY As String = "Select mtc.ID_mon_tc,mtc.Ky_dang_ky,mtc.ID_mon,mtc.So_tin_chi, mtc.Ky_hieu_lop_tc, ltc.Ten_lop_hp, ltc.STT_lop, ltc.ID_cb, ltc.ID_lop_tc, ltc.ID_dts, " &
+            Dim QUERY As String = "Select mtc.ID_mon_tc,mtc.Ky_dang_ky,mtc.ID_mon,mtc.So_tin_chi, mtc.Ky_hieu_lop_tc, ltc.Ten_lop_hp, ltc.STT_lop, ltc.ID_cb, ltc.ID_lop_tc, ltc.ID_dts, ltc.isThuc_hanh, " &
                                 "ltc.ID_lops, ltc.Tu_tuan, ltc.Den_tuan, ltc.Tu_ngay, ltc.Den_ngay FROM PLAN_MonTinChi_TC mtc JOIN PLAN_LopTinChi_TC ltc ON ltc.ID_mon_tc = mtc.ID_mon_tc" &
                                 " AND ltc.ID_lop_lt =0 AND mtc.Ky_dang_ky = " & mKy_dang_ky
             Dim dt As DataTable = Connect.SelectTable(QUERY, False, 300)
@@ -91,9 +91,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
                     Dim ID_co_so As Integer = CInt(drLops(0)("ID_co_so"))
                     ' A name with four leading digits and a trailing digit loses its first two
                     ' characters and its last one. Example: "2021AB3" becomes "21AB". A name
-                    ' shorter than four characters throws here, and the Catch then ends the whole
-                    ' run.
-                    If IsNumeric(Ten_lop.Substring(0, 4)) And IsNumeric(Ten_lop.Substring(Ten_lop.Length - 1, 1)) Then
+                    ' shorter than four characters is kept as it is.
+                    If Ten_lop.Length >= 4 AndAlso (IsNumeric(Ten_lop.Substring(0, 4)) And IsNumeric(Ten_lop.Substring(Ten_lop.Length - 1, 1))) Then
                         Ten_lop = Ten_lop.Substring(2, Ten_lop.Length - 1 - 2)
                     End If
                     Dim r() As DataRow = dtMonTinChi.Select("ID_mon='" & ID_mon & "' AND ID_co_so_dao_tao = '" & ID_co_so & "'")
@@ -164,10 +163,14 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             MonTinChi.Tich_hop = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, ID_mon, "Tich_hop")), GetValueFromSource(ID_kh_mon, ID_mon, "Tich_hop"), 0)
                             MonTinChi.Kiem_tra = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, ID_mon, "Kiem_tra")), GetValueFromSource(ID_kh_mon, ID_mon, "Kiem_tra"), 0)
 
-                            ' A new course row is inserted for every qualifying subject. Its
-                            ' returned ID decides whether a section exists in dt.
+                            ' The period's existing course row is reused; otherwise a new one is
+                            ' inserted. Its ID decides whether a section exists in dt.
+                            If r.Length > 0 Then
+                                ID_mon_tc = r(0)("ID_mon_tc")
+                            Else
                             ID_mon_tc = SourceMonTinChi.ThemMoi_ESSMonTinChi_CoSo(MonTinChi)
                             ImportMonTinChi(MonTinChi, dtMonTinChi)
+                            End If
                         Else
                             Continue For
                         End If
@@ -277,6 +280,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                 LopTinChi.ID_cb5 = ID_cb5.ToString
                                 LopTinChi.ID_kh_mon = ID_kh_mon.ToString
                                 Dim ID_lop_tc As Integer = SourceMonTinChi.ThemMoi_ESSLopTinChi_SinhSuKienTuDong(LopTinChi, ListGiaiDoan)
+                                LopTinChi.ID_lop_tc = ID_lop_tc
+                                ImportLopTinChi(LopTinChi, dt)
 
                             End If
                         Else
@@ -329,7 +334,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
     ''' </summary>
     Private Function GetValueFromSource(ByVal ID_kh_mon As Integer, ByVal ID_mon As Integer, fileName As String) As String
         If IsNothing(_dtSouce) Then
-            Call GetValueFromMon(ID_mon, fileName)
+            Return GetValueFromMon(ID_mon, fileName)
         End If
         Dim dr() As DataRow = _dtSouce.Select("ID_kh_mon = '" & ID_kh_mon & "' AND ID_mon='" & ID_mon & "'")
         If dr.Length > 0 Then
