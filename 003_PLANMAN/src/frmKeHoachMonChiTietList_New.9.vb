@@ -59,16 +59,21 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         tu = tuan_thu
                         nam_tu = khTuan.KeHoachTuan(i).Nam
                         ngay_tu = GetTuNgay(tu, _khTuan)
+                        If i = khTuan.Count - 1 Then
+                            list.Add(New ESS.Objects.Giai_doan(nam_tu, nam_tu, tu, tu, ngay_tu, GetDenNgay(tu, _khTuan), (rows(0)("T." & khTuan.KeHoachTuan(i).ID_kh_tuan))))
+                        End If
                         For j As Integer = i + 1 To khTuan.Count - 1
                             If source.Columns.Contains("T." & khTuan.KeHoachTuan(j).ID_kh_tuan) Then
                                 Dim tuan_thu_den As Integer = khTuan.KeHoachTuan(j).Tuan_thu
                                 Dim nam_tuan_thu_den As Integer = khTuan.KeHoachTuan(j).Nam
                                 If Not (IsNumeric(rows(0)("T." & khTuan.KeHoachTuan(j).ID_kh_tuan)) Or rows(0)("T." & khTuan.KeHoachTuan(i).ID_kh_tuan).ToString.Split("/").Length = 2) Or j = khTuan.Count - 1 Or rows(0)("T." & khTuan.KeHoachTuan(j).ID_kh_tuan).ToString <> rows(0)("T." & khTuan.KeHoachTuan(i).ID_kh_tuan).ToString Then
                                     ' The stage ends the week before the one that broke the run,
-                                    ' except at the final plan week, which is kept; e.g. "2" in
+                                    ' except at the final plan week holding the same value, which
+                                    ' is kept; e.g. "2" in
                                     ' weeks 1-3 and "3" in week 4 gives a stage of weeks 1 to 3.
-                                    den = CInt(IIf(j = khTuan.Count - 1, tuan_thu_den, tuan_thu_den - 1))
-                                    nam_den = CInt(IIf(j = khTuan.Count - 1, nam_tuan_thu_den, nam_tuan_thu_den - 1))
+                                    Dim giu_cuoi As Boolean = j = khTuan.Count - 1 AndAlso rows(0)("T." & khTuan.KeHoachTuan(j).ID_kh_tuan).ToString = rows(0)("T." & khTuan.KeHoachTuan(i).ID_kh_tuan).ToString
+                                    den = CInt(IIf(giu_cuoi, tuan_thu_den, khTuan.KeHoachTuan(j - 1).Tuan_thu))
+                                    nam_den = CInt(IIf(giu_cuoi, nam_tuan_thu_den, khTuan.KeHoachTuan(j - 1).Nam))
 
                                     ngay_den = GetDenNgay(den, _khTuan)
                                     list.Add(New ESS.Objects.Giai_doan(nam_tu, nam_den, tu, den, ngay_tu, ngay_den, (rows(0)("T." & khTuan.KeHoachTuan(i).ID_kh_tuan))))
@@ -78,8 +83,8 @@ Partial Public Class frmKeHoachMonChiTietList_New
                                     nam_den = 0
                                     ' Next then raises i to j, so the outer scan resumes at the
                                     ' week that ended this stage, and that week can open the next
-                                    ' stage.
-                                    i = j - 1
+                                    ' stage; a kept final week is passed over.
+                                    i = CInt(IIf(giu_cuoi, j, j - 1))
                                     Exit For
                                 End If
                             End If
@@ -116,6 +121,9 @@ Partial Public Class frmKeHoachMonChiTietList_New
                             tu = tuan_thu
                             nam_tu = khTuan.KeHoachTuan(i).Nam
                             ngay_tu = GetTuNgay(tu, _khTuan)
+                            If i = khTuan.Count - 1 Then
+                                list.Add(New ESS.Objects.Giai_doan(nam_tu, nam_tu, tu, tu, ngay_tu, GetDenNgay(tu, _khTuan), (rows(0)("T." & khTuan.KeHoachTuan(i).ID_kh_tuan))))
+                            End If
                             For j As Integer = i + 1 To khTuan.Count - 1
                                 If source.Columns.Contains("T." & khTuan.KeHoachTuan(j).ID_kh_tuan) Then
                                     Dim tuan_thu_den As Integer = khTuan.KeHoachTuan(j).Tuan_thu
@@ -155,11 +163,12 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
                                     ' The stage carries the cell value of its starting week.
                                     list.Add(New ESS.Objects.Giai_doan(nam_tu, nam_den, tu, den, ngay_tu, ngay_den, (rows(0)("T." & khTuan.KeHoachTuan(i).ID_kh_tuan))))
+                                    ' A stage that kept week j leaves it out of the outer scan.
+                                    i = CInt(IIf(den = tuan_thu_den AndAlso nam_den = nam_tuan_thu_den, j, j - 1))
                                     tu = 0
                                     den = 0
                                     nam_tu = 0
                                     nam_den = 0
-                                    i = j - 1
                                     Exit For
 
 
