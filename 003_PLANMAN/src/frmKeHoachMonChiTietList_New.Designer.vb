@@ -1210,7 +1210,7 @@ Partial Class frmKeHoachMonChiTietList_New
         Me.lbSoLopKeHoach.AutoSize = True
         Me.lbSoLopKeHoach.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lbSoLopKeHoach.ForeColor = System.Drawing.Color.Blue
-        Me.lbSoLopKeHoach.Location = New System.Drawing.Point(-420, 316)
+        Me.lbSoLopKeHoach.Location = New System.Drawing.Point(253, 23)
         Me.lbSoLopKeHoach.Name = "lbSoLopKeHoach"
         Me.lbSoLopKeHoach.Size = New System.Drawing.Size(16, 15)
         Me.lbSoLopKeHoach.TabIndex = 1
