@@ -302,7 +302,11 @@ Public Class frmKeHoachMonChiTietOpen
                 luID_he.EditValue = mID_he
             End If
             '---------------------------
-            luID_khoa.Properties.DataSource = clsLop.Khoa()
+            If mID_he > 0 Then
+                luID_khoa.Properties.DataSource = clsLop.Khoa(mID_he)
+            Else
+                luID_khoa.Properties.DataSource = clsLop.Khoa()
+            End If
             If mID_khoa > 0 Then
                 luID_khoa.EditValue = mID_khoa
             End If
@@ -312,7 +316,11 @@ Public Class frmKeHoachMonChiTietOpen
                 luKhoaHoc.EditValue = mKhoa_hoc
             End If
             '---------------------------
-            luID_chuyen_nganh.Properties.DataSource = clsLop.Chuyen_nganh_dao_tao()
+            If mID_khoa > 0 And mID_he > 0 Then
+                luID_chuyen_nganh.Properties.DataSource = clsLop.Chuyen_nganh_dao_tao_theo_khoa(mID_khoa, mID_he)
+            Else
+                luID_chuyen_nganh.Properties.DataSource = clsLop.Chuyen_nganh_dao_tao()
+            End If
             If mID_chuyen_nganh > 0 Then
                 luID_chuyen_nganh.EditValue = mID_chuyen_nganh
             End If
@@ -354,6 +362,7 @@ Public Class frmKeHoachMonChiTietOpen
             clsLop = New Lop_BLL(mNam_hoc, _sqlGet_LopID)
             LoadComboBox()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
