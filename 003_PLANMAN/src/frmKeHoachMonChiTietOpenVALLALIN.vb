@@ -311,12 +311,12 @@ Public Class frmKeHoachMonChiTietOpenVALLALIN
             luID_he.Properties.DataSource = clsLop.He_dao_tao()
             If mID_he > 0 Then luID_he.EditValue = mID_he
 
-            luID_khoa.Properties.DataSource = clsLop.Khoa
+            If mID_he > 0 Then luID_khoa.Properties.DataSource = clsLop.Khoa(mID_he) Else luID_khoa.Properties.DataSource = clsLop.Khoa
             If mID_khoa > 0 Then luID_khoa.EditValue = mID_khoa
             FillLuKhoahoc(luKhoaHoc, 0, 0)
             If mKhoa_hoc > 0 Then luKhoaHoc.EditValue = mKhoa_hoc
 
-            luID_chuyen_nganh.Properties.DataSource = clsLop.Chuyen_nganh_dao_tao
+            If mID_khoa > 0 And mID_he > 0 Then luID_chuyen_nganh.Properties.DataSource = clsLop.Chuyen_nganh_dao_tao_theo_khoa(mID_khoa, mID_he) Else luID_chuyen_nganh.Properties.DataSource = clsLop.Chuyen_nganh_dao_tao
             If mID_chuyen_nganh > 0 Then luID_chuyen_nganh.EditValue = mID_chuyen_nganh
             If Not IsNothing(luHocKyNamHoc.EditValue) Then
                 ' Both year lookups start on the selected plan's ID_kh, and the handlers are
@@ -366,7 +366,8 @@ Public Class frmKeHoachMonChiTietOpenVALLALIN
                 LoadComboBox()
             End If
         Catch ex As Exception
-
+            luHocKyNamHoc.EditValue = Nothing
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub luKhoaHoc_EditValueChanged(sender As Object, e As EventArgs) Handles luKhoaHoc.EditValueChanged
