@@ -81,8 +81,9 @@ Public Class frmKeHoachMonChiTietXepTiet
     End Sub
 
     Private Sub frmLapKeHoachNamCreate_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Dim fillBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(fillBrush, 0, 0, Width, Height)
+        Using fillBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(fillBrush, 0, 0, Width, Height)
+        End Using
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
