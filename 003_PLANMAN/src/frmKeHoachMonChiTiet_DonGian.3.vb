@@ -261,7 +261,7 @@ Partial Public Class frmKeHoachMonChiTiet_DonGian
 
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
