@@ -59,6 +59,7 @@ Public Class frmKeHoachMonChiTiet_Xuat_TKB
         ' of the form.
         b = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'Tao moi hoac ke thua tu ky truoc
@@ -1000,7 +1001,8 @@ Public Class frmKeHoachMonChiTiet_Xuat_TKB
             Dim rpt As New rptPlan_TKB_ToanTruong(dv, mID_kh, Tu_tuan, Den_tuan, mHoc_ky, mNam_hoc)
 
             Call PrintXtraReport(rpt)
-        Catch
+        Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
