@@ -221,13 +221,14 @@ Public Class frmKeHoachMonChuyenNganh
                 Next
                 'Nếu có thực hành thì hiển thị form nhập số lý thuyết, thực hành
                 If HasThucHanh Then
-                    Dim frm As New frmKeHoachMonChuyenNganh_NhapSoTiet(listKeHoach)
+                    Using frm As New frmKeHoachMonChuyenNganh_NhapSoTiet(listKeHoach)
                     frm.ShowDialog()
                     If frm.isOK Then
                         For Each dr In frm._source
                             XepKeHoachThuCong(dr.So_tiet_ly_thuyet_tuan_temp, dr.So_tiet_thuc_hanh_tuan_temp, dr.ID)
                         Next
                     End If
+                    End Using
                     'nếu không
                 Else
                     ' An ID of 0 applies the digit as theory periods to every selected row, with 0
@@ -254,6 +255,7 @@ Public Class frmKeHoachMonChuyenNganh
             If _PLAN_KeHoachMonChuyenNganh_ID > 0 And _PLAN_KeHoachMonChuyenNganh_ID <> KeHoachID Then Continue For
 
             Dim currKeHoach As ESS.PLAN_KeHoachMonChuyenNganh_Model = _BLL.SelectKeHoach(KeHoachID)
+            If IsNothing(currKeHoach) Then Continue For
             'Xóa giá trị cũ trước khi set mới, xép cho đến khi dư giờ
             Dim cellSeletedRowArr As DevExpress.XtraGrid.Columns.GridColumn() = grvDanhSach.GetSelectedCells(RowSelected(I))
             Dim maxIndexAA As Integer = cellSeletedRowArr.Count - 1
