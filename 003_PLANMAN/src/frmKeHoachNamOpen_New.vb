@@ -193,13 +193,17 @@ Public Class frmKeHoachNamOpen_New
             Loader = False
             Dim dt As New DataTable
             ' Each EditValue assigned below raises its EditValueChanged handler, which copies the
-            ' value back into the m field. Setting luID_he first lets its handler narrow
-            ' luID_khoa, but the next line then replaces that with the full faculty list.
+            ' value back into the m field. The faculty and major lists are narrowed as the
+            ' handlers narrow them.
             luID_he.Properties.DataSource = clsLop.He_dao_tao
             If mID_he > 0 Then
                 luID_he.EditValue = mID_he
             End If
-            luID_khoa.Properties.DataSource = clsLop.Khoa
+            If mID_he > 0 Then
+                luID_khoa.Properties.DataSource = clsLop.Khoa(mID_he)
+            Else
+                luID_khoa.Properties.DataSource = clsLop.Khoa
+            End If
             If mID_khoa > 0 Then
                 luID_khoa.EditValue = mID_khoa
             End If
@@ -208,8 +212,11 @@ Public Class frmKeHoachNamOpen_New
             If mKhoa_hoc > 0 Then
                 luKhoaHoc.EditValue = mKhoa_hoc
             End If
-            ' This replaces any major list that the luID_khoa handler narrowed just above.
-            luID_chuyen_nganh.Properties.DataSource = clsLop.Chuyen_nganh_dao_tao
+            If mID_khoa > 0 And mID_he > 0 Then
+                luID_chuyen_nganh.Properties.DataSource = clsLop.Chuyen_nganh_dao_tao_theo_khoa(mID_khoa, mID_he)
+            Else
+                luID_chuyen_nganh.Properties.DataSource = clsLop.Chuyen_nganh_dao_tao
+            End If
             If mID_chuyen_nganh > 0 Then
                 luID_chuyen_nganh.EditValue = mID_chuyen_nganh
             End If
@@ -247,6 +254,7 @@ Public Class frmKeHoachNamOpen_New
                 LoadComboBox()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
