@@ -112,7 +112,7 @@ Public Class frmKeHoachNam_SaoChepTheoLop
             Next
             Thongbao("Đã sao chép thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
