@@ -79,6 +79,7 @@ Partial Public Class frmKeHoachThi_MILAREX
         ' the bottom.
         Dim viewBrush1 As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(viewBrush1, 0, 0, Me.Width, Me.Height)
+        viewBrush1.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim frm As New frmKeHoachMonChiTietCreate
@@ -98,7 +99,9 @@ Partial Public Class frmKeHoachThi_MILAREX
         mkhMonCT.Load_PLAN_KeHoachKy(mHoc_ky, mNam_hoc, Tu_tuan, Den_tuan)
 
         mID_kh = frm.ID_kh
-        ' Nganh_chuyen_nganh and Khoa are never assigned here, so both are passed as 0.
+        ' Nganh_chuyen_nganh and Khoa take the specialisation and faculty chosen in the open dialog.
+        Nganh_chuyen_nganh = frm.ID_chuyen_nganh
+        Khoa = frm.ID_khoa
         mkhMonCT = New KehoachMonChiTiet_BLL(mHoc_ky, mNam_hoc, mID_he, mKhoa_hoc, Nganh_chuyen_nganh, Khoa)
 
         HienThiKeHoach()
