@@ -59,8 +59,8 @@ Public Class frmKhoaHocCaHoc
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
-        ' An exception ends the loop silently: rows already written stay saved and no reload
-        ' happens.
+        ' An exception ends the loop and its message is shown: rows already written stay saved
+        ' and no reload happens.
         Try
             Dim dt As DataTable = grcDanhSach.DataSource
             For i As Integer = 0 To dt.Rows.Count - 1
@@ -91,7 +91,7 @@ Public Class frmKhoaHocCaHoc
             Reload()
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
 
