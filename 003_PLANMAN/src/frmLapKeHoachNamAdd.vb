@@ -29,6 +29,7 @@ Public Class frmLapKeHoachNamAdd
     Private Sub frmLapKeHoachNamAdd_Paint(sender As Object, e As PaintEventArgs) Handles MyBase.Paint
         Dim linearGradientBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0F)
         e.Graphics.FillRectangle(linearGradientBrush, 0, 0, Me.Width, Me.Height)
+        linearGradientBrush.Dispose()
     End Sub
 
     Property Ky_hieu As String
@@ -57,6 +58,7 @@ Public Class frmLapKeHoachNamAdd
         End Set
     End Property
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
+        If cmbNghi.SelectedItem Is Nothing Then Return
         ID_ky_hieu = CInt(cmbNghi.SelectedValue)
         ' The selected list item must carry a Ky_hieu field besides the id and name columns bound
         ' to the combo.
@@ -73,6 +75,7 @@ Public Class frmLapKeHoachNamAdd
     Private Sub cmdThemNgayNghi_Click(sender As Object, e As EventArgs) Handles cmdThemNgayNghi.Click
         Dim frm As New lorlaVia_DMKeHoach_KyHieu
         frm.ShowDialog()
+        frm.Dispose()
         ' Reloads after the catalogue closes so newly added symbols appear in the list.
         Dim dt As DataTable = mkhLop.DanhmucKyHieu()
         mdlCommon.FillCombo(cmbNghi, dt, "ID_ky_hieu", "Ten_ky_hieu")
