@@ -335,6 +335,7 @@ Public Class frmLapKeHoachNamList_New
             colKhoaHoc.BestFit()
             colTenLop.BestFit()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo")
         End Try
     End Sub
     Private Function CreatGridBand(ByVal Caption As String, Optional ByVal rowCount As Integer = 1, Optional ByVal parentBand As DevExpress.XtraGrid.Views.BandedGrid.GridBand = Nothing) As DevExpress.XtraGrid.Views.BandedGrid.GridBand
@@ -510,7 +511,7 @@ Public Class frmLapKeHoachNamList_New
                 Process.Start(sfd.FileName)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo")
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
@@ -567,7 +568,7 @@ Public Class frmLapKeHoachNamList_New
                                         Dim ID_lop = 0
                                         Dim ID_kh_tuan As Integer = columsNameArr.Split(".")(1)
 
-                                        _row = dt_lop.Select("Ten_lop = '" & dt.Rows(i)("Ten_lop").ToString & "'")
+                                        _row = dt_lop.Select("Ten_lop = '" & dt.Rows(i)("Ten_lop").ToString.Replace("'", "''") & "'")
                                         If _row.Length > 0 Then
                                             ID_lop = _row(0)("ID_lop")
 
@@ -682,16 +683,14 @@ Public Class frmLapKeHoachNamList_New
     End Sub
 
     ''' <summary>
-    ''' mID_kh and mNam_hoc change here, but khLop, mkhTuan and the grid still belong to the
+    ''' mID_kh and mNam_hoc are not changed here; khLop, mkhTuan and the grid still belong to the
     ''' previous plan until Mở kế hoạch is used.
     ''' </summary>
     Private Sub btnTaoMoi_Click(sender As Object, e As EventArgs) Handles btnTaoMoi.Click
         Dim frm As New frmLapKeHoachNamCreate
         Call frm.ShowDialog(khLop)
         If frm.OK Then
-            mID_kh = frm.ID_kh
-            mNam_hoc = frm.Nam_hoc
-            SaveLog(731, LoaiSuKien.Them, "Tạo kế hoạch năm " & mNam_hoc)
+            SaveLog(731, LoaiSuKien.Them, "Tạo kế hoạch năm " & frm.Nam_hoc)
             Thongbao("Kế hoạch đã được tạo, Bạn bấm nút Mở kế hoạch", MsgBoxStyle.Information, "Thông báo")
         End If
     End Sub
@@ -763,7 +762,7 @@ Public Class frmLapKeHoachNamList_New
             Dim rpt As New rptKeHoachNam(ds)
             PrintXtraReport(rpt)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo")
         End Try
     End Sub
     Private Sub btnInKeHoachToanTruong_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnInKeHoachToanTruong.ItemClick
@@ -798,7 +797,7 @@ Public Class frmLapKeHoachNamList_New
             Dim rpt As New rptKeHoachNamHoc(ds)
             PrintXtraReport(rpt)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo")
         End Try
     End Sub
     Private Sub btnQuanLyKyHieu_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnQuanLyKyHieu.ItemClick
@@ -865,7 +864,7 @@ Public Class frmLapKeHoachNamList_New
                 dt_load = CType(grvDanhSach.DataSource, DataView).ToTable
             End If
 
-            Dim dt_ky_hieu_tuan As DataTable = mkhTuan.Load_KeHoachTuan_List(mID_kh)
+            Dim dt_ky_hieu_tuan As DataTable = mkhTuan.Load_KeHoachTuan_List(mID_kh).DefaultView.ToTable(True, "ID_kh_tuan", "Nam", "Thang", "Tuan_thu", "Tu_ngay", "Den_ngay")
 
             If IsNumeric(luID_he.EditValue) Then
                 dt_load = SelectToTable(dt_load, "ID_he = " & luID_he.EditValue)
@@ -1047,7 +1046,7 @@ Public Class frmLapKeHoachNamList_New
             frm.StartPosition = FormStartPosition.CenterScreen
             ShowDialogAutoWidth(frm)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo")
         End Try
     End Sub
     ''' <summary>
