@@ -32,6 +32,7 @@ Public Class frmLapKeHoachThucTapLamSangList
         Dim oBrush As Brush
         oBrush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click
         Dim frm As New frmLapKeHoachThucTapLamSangOpen
