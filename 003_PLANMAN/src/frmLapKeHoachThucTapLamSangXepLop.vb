@@ -106,8 +106,9 @@ Public Class frmLapKeHoachThucTapLamSangXepLop
   End Sub
 
   Private Sub frmLamKeHoachThucTapLamSangXepLop_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
-    Dim oBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-    e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+    Using oBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
+      e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+    End Using
   End Sub
 
   Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
