@@ -39,7 +39,7 @@ Public Class frmLayHocPhan_TheoCTrDT_Ky_KeHoachMon
         End Try
     End Sub
     Private Sub cmdOpen_Click(sender As Object, e As EventArgs) Handles cmdOpen.Click
-        ' Any failure ends the loop without a message, and rows inserted before it stay in the
+        ' Any failure ends the loop with a message, and rows inserted before it stay in the
         ' plan.
         Try
             Dim Db As New ESS.Bussines.DanhMuc_Bussines
@@ -79,7 +79,7 @@ Public Class frmLayHocPhan_TheoCTrDT_Ky_KeHoachMon
                 End If
             Next
         Catch ex As Exception
-
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
