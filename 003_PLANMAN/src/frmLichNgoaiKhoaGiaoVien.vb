@@ -23,8 +23,9 @@ Public Class frmLichNgoaiKhoaGiaoVien
         Loader = True
     End Sub
     Private Sub frmLichNgoaiKhoaLop_Paint(sender As Object, e As PaintEventArgs) Handles MyBase.Paint
-        Dim bBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(bBrush, 0, 0, Me.Width, Me.Height)
+        Using bBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(bBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub frmLichNgoaiKhoaLop_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
@@ -107,6 +108,7 @@ Public Class frmLichNgoaiKhoaGiaoVien
                     Call LoadSuKienNgoaiKhoa(Nothing, Nothing)
                     Thongbao("Đã thêm sự kiện ngoại khóa thành công !", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 End If
+                frm.Dispose()
 
             Else
                 Thongbao("Bạn phải chọn lớp để thêm sự kiện !", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
