@@ -23,10 +23,11 @@ Public Class frmLichNgoaiKhoaLop
     Private Sub frmLichNgoaiKhoaLop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' At 90 degrees the gradient runs vertically from gBgColor1 at the top to gBgColor2 at the
         ' bottom.
-        Dim gbrush As Brush = _
+        Using gbrush As Brush = _
     New System.Drawing.Drawing2D.LinearGradientBrush( _
         New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(gbrush, 0, 0, Me.Width, Me.Height)
+            e.Graphics.FillRectangle(gbrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub frmLichNgoaiKhoaLop_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
@@ -118,6 +119,7 @@ Public Class frmLichNgoaiKhoaLop
                     Me.LoadSuKienNgoaiKhoa(Nothing, Nothing)
                     Thongbao("Đã thêm sự kiện ngoại khóa thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End If
+                frm.Dispose()
             Else
                 Thongbao("Bạn phải chọn lớp để thêm sự kiện !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 cmbID_lop.Focus()
