@@ -26,8 +26,9 @@ Public Class frmLichNgoaiKhoaPhong
     Private Sub frmLichNgoaiKhoaLop_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         ' A vertical gradient between the two global background colors, redrawn over the whole
         ' form on each paint.
-        Dim brush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        Using brush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub frmLichNgoaiKhoaLop_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
@@ -113,6 +114,7 @@ Public Class frmLichNgoaiKhoaPhong
                     LoadSuKienNgoaiKhoa(Nothing, Nothing)
                     Thongbao("Đã thêm sự kiện ngoại khóa thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End If
+                frm.Dispose()
             Else
                 Thongbao("Bạn phải chọn lớp để thêm sự kiện !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 cmbID_phong.Focus()
