@@ -34,6 +34,7 @@ Public Class frmLichNgoaiKhoaTruong
 
         ' Fill rectangle. 
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
     
     Private Sub frmLichNgoaiKhoaLop_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -114,6 +115,7 @@ Public Class frmLichNgoaiKhoaTruong
                     Call LoadSuKienNgoaiKhoa(Nothing, Nothing)
                     Call Thongbao("Đã thêm sự kiện ngoại khóa thành công !", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                 End If
+                frm.Dispose()
             End With
         Catch ex As Exception
             ' Cells saved before an exception stay saved, and the grid is not reloaded in that
