@@ -28,7 +28,9 @@ Public Class frmLichPhanBoMonHoc
                                "AND sk.Tu_tuan <= " & Tuan_thu & " AND sk.Den_tuan >=" & Tuan_thu
         Dim _dt As New DataTable
         If _ID_mon = 0 Then
-            _dt = Nothing
+            _dt.Columns.Add("ID_lop_tc", GetType(Integer))
+            _dt.Columns.Add("Thu", GetType(Integer))
+            _dt.Columns.Add("Tiet", GetType(Integer))
         Else
             _dt = Connect.SelectTable(strSQL, False, CacheExpiryTime.Medium)
         End If
