@@ -43,9 +43,8 @@ Public Class frmLichPhanBoMonHocLyThuyet
                     Dim Dong = dtb.Rows(I)
                     Dim Kq As Boolean = False
                     For J As Integer = 0 To Tam.Length - 1
-                        ' An empty entry, as from a trailing comma, is contained in every code and
-                        ' removes every row.
-                        If Dong("Ky_hieu").ToString().Trim().Contains(Tam(J).Trim()) Then
+                        ' An empty entry, as from a trailing comma, is skipped.
+                        If Tam(J).Trim() <> "" AndAlso Dong("Ky_hieu").ToString().Trim().Contains(Tam(J).Trim()) Then
                             Kq = True
                             Exit For
                         End If
@@ -134,9 +133,8 @@ Public Class frmLichPhanBoMonHocLyThuyet
 
                     Dim Kq As Boolean = False
                     For J As Integer = 0 To Tam.Length - 1
-                        ' Here a code is excluded only when Ky_hieu starts with it, unlike the
-                        ' Contains test in LoadData.
-                        If DtB.Rows(I)("Ky_hieu").ToString().Trim().IndexOf(Tam(J).Trim()) = 0 Then
+                        ' Same Contains test as in LoadData; empty entries are skipped.
+                        If Tam(J).Trim() <> "" AndAlso DtB.Rows(I)("Ky_hieu").ToString().Trim().Contains(Tam(J).Trim()) Then
 
                             Kq = True
                             Exit For
