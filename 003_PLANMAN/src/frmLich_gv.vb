@@ -171,7 +171,8 @@ Public Class frmLich_gv
                 _stt = fgSK.Item(fgSK.MouseRow, "STT")
                 fgSK.DoDragDrop("kk", DragDropEffects.Copy)
             ElseIf e.Button = MouseButtons.Right Then
-                ' This uses _stt from the last left-button press, not the row under the mouse.
+                ' This uses the lesson in the row under the mouse.
+                _stt = fgSK.Item(fgSK.MouseRow, "STT")
                 _mask = _us4.List_free_cell(_stt)
                 If _mask Is Nothing Then Exit Sub
                 SetMask(True)
@@ -182,8 +183,13 @@ Public Class frmLich_gv
         End Try
     End Sub
     Private Sub fg_DragOver(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fg.DragOver
-        ' Every cell accepts the drop. Whether the slot is valid is decided only in DragDrop.
-        e.Effect = DragDropEffects.Copy
+        ' Only the "kk" payload from the lesson grid is accepted; whether the slot is valid is decided
+        ' in DragDrop.
+        If e.Data.GetDataPresent(DataFormats.StringFormat) AndAlso CStr(e.Data.GetData(DataFormats.StringFormat)) = "kk" Then
+            e.Effect = DragDropEffects.Copy
+        Else
+            e.Effect = DragDropEffects.None
+        End If
     End Sub
     Private Sub fg_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fg.DragDrop
         Dim i As Integer
@@ -191,6 +197,7 @@ Public Class frmLich_gv
         Dim ca As Integer
 
         Try
+            If Not _mask Is Nothing Then SetMask(False)
             thu = fg.Cols(fg.MouseCol).Name
             ' Row 0 is the header, so period numbers start at 0.
             ca = fg.MouseRow - 1
@@ -249,8 +256,8 @@ Public Class frmLich_gv
             thu = fg.ColSel - 2
             ca = fg.RowSel - 1
 
-            For i As Integer = fg.Selection.LeftCol To fg.Selection.RightCol
-                For j As Integer = fg.Selection.TopRow To fg.Selection.BottomRow
+            For i As Integer = Math.Max(fg.Selection.LeftCol, 2) To fg.Selection.RightCol
+                For j As Integer = Math.Max(fg.Selection.TopRow, 1) To fg.Selection.BottomRow
                     ' The day here comes from the column position minus the two fixed columns, not
                     ' from the column Name.
                     thu = i - 2
@@ -276,8 +283,9 @@ Public Class frmLich_gv
     End Sub
 
     Private Sub frmLich_gv_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Dim brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        Using brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     Private Sub btnIn_PLAN__Click(sender As Object, e As EventArgs) Handles cmdPrint.Click
         Dim dt As DataTable = _us4.Lich_giaovien_print(cboGiaovien.SelectedIndex)
