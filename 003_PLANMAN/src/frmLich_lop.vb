@@ -8,7 +8,7 @@ Imports System.Drawing.Printing
 Public Class frmLich_lop
     Dim _us4 As ESS.Bussines.Xep_ThoiKhoaBieu_BLL
     Dim _data_load As Boolean
-    Dim _stt, _idx_lop As Integer
+    Dim _stt As Integer = -1, _idx_lop As Integer
     ''' <summary>
     ''' Points returned by List_free_cell for the dragged event; Nothing skips highlighting.
     ''' </summary>
@@ -27,6 +27,7 @@ Public Class frmLich_lop
         Dim i As Integer
         For i = 0 To _mask.Count - 1
             pt = _mask(i)
+            If pt.X + 2 >= fg.Cols.Count OrElse pt.Y + 1 >= fg.Rows.Count Then Continue For
             If val Then
                 ' Points are zero-based (X = day offset, Y = period). Row 0 is the header and
                 ' columns 0–1 hold session and period group, so point (0,0) maps to row 1, column
@@ -164,19 +165,25 @@ Public Class frmLich_lop
             _stt = CInt(fgSK(fgSK.MouseRow, "STT"))
             ' DoDragDrop blocks until the drag ends, so the line after it runs only after the
             ' drop. The free-cell highlight during the drag comes from fg_DragEnter instead. The
-            ' "kk" payload is never read; the dragged event is identified by _stt.
+            ' "kk" payload only marks the drag as this grid's; the event is identified by _stt.
             fgSK.DoDragDrop("kk", DragDropEffects.Copy)
             _mask = _us4.List_free_cell(_stt)
         Catch ex As Exception
         End Try
     End Sub
     Private Sub fg_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fg.DragOver
-        e.Effect = DragDropEffects.Copy
+        ' Only the "kk" payload from the event grid is accepted; the event comes from _stt.
+        If e.Data.GetDataPresent(DataFormats.StringFormat) AndAlso CStr(e.Data.GetData(DataFormats.StringFormat)) = "kk" Then
+            e.Effect = DragDropEffects.Copy
+        Else
+            e.Effect = DragDropEffects.None
+        End If
     End Sub
     Private Sub fg_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fg.DragDrop
         Dim thu, tiet As Integer
         Dim _err As String
         Try
+            If Not _mask Is Nothing Then SetMask(False)
             If (fg.MouseCol >= fg.Cols.Count) Or (fg.MouseRow >= fg.Rows.Count) Then Exit Sub
             ' Prefixing "0" turns an empty column name into 0 instead of an exception, so the
             ' range check below rejects it.
@@ -207,6 +214,7 @@ Public Class frmLich_lop
         End Try
     End Sub
     Private Sub fg_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fg.DragEnter
+        If _stt < 0 Then Exit Sub
         _mask = _us4.List_free_cell(_stt)
         If Not _mask Is Nothing Then SetMask(True)
     End Sub
@@ -225,10 +233,10 @@ Public Class frmLich_lop
                 Dim thu As Integer = fg.ColSel - 2
                 Dim tiet As Integer = fg.RowSel - 1
                 Dim j, i As Integer
-                For j = fg.Selection.LeftCol To fg.Selection.RightCol
+                For j = Math.Max(fg.Selection.LeftCol, 2) To fg.Selection.RightCol
                     ' Each selected cell is unscheduled separately; Changed is set if any single
                     ' call reports success.
-                    For i = fg.Selection.TopRow To fg.Selection.BottomRow
+                    For i = Math.Max(fg.Selection.TopRow, 1) To fg.Selection.BottomRow
                         ' Same offsets as SetMask: two fixed columns and one header row.
                         thu = j - 2
                         tiet = i - 1
@@ -251,8 +259,9 @@ Public Class frmLich_lop
         If e.KeyCode = Keys.Enter Then Set_WidHei()
     End Sub
     Private Sub frmLich_lop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim ln As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(ln, 0, 0, Me.Width, Me.Height)
+        Using ln As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(ln, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     Private Sub btnIn_PLAN__Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
         Dim _dt As DataTable = _us4.Lich_lop_print(cboLop.SelectedIndex)
@@ -267,13 +276,21 @@ Public Class frmLich_lop
     End Sub
     Private Sub cmdSuKien_LopGhep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSuKien_LopGhep.Click
 
-        ' _stt is the event last pressed in fgSK; it stays 0 until one has been pressed.
+        ' _stt is the event last pressed in fgSK; it is -1 until one has been pressed.
+        If _stt < 0 Then Exit Sub
         _us4.ThemMoi_SuKien(_stt)
+        cboLop_SelectedIndexChanged(Nothing, Nothing)
+        Changed = True
         Thongbao("Thêm sự kiện thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
     End Sub
     Private Sub cmdXoa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXoa.Click
 
+        If _stt < 0 Then Exit Sub
         _us4.Xoa_SuKien_LopMon(_stt)
+        ' The later events move down one index, so _stt no longer names a pressed event.
+        _stt = -1
+        cboLop_SelectedIndexChanged(Nothing, Nothing)
+        Changed = True
         Thongbao("Xóa sự kiện thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
     End Sub
 
