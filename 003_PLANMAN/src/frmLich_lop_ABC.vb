@@ -190,12 +190,16 @@ Public Class frmLich_lop_ABC
     'FG
     'Kéo một sự kiện vào grid lịch lớp
     Private Sub fg_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fg.DragOver
-        ' Any dragged data is accepted. The "kk" payload is never read; the lesson comes from
-        ' _stt.
-        e.Effect = DragDropEffects.Copy
+        ' Only the "kk" payload from the lesson grid is accepted; the lesson comes from _stt.
+        If e.Data.GetDataPresent(DataFormats.StringFormat) AndAlso CStr(e.Data.GetData(DataFormats.StringFormat)) = "kk" Then
+            e.Effect = DragDropEffects.Copy
+        Else
+            e.Effect = DragDropEffects.None
+        End If
     End Sub
     Private Sub fg_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fg.DragDrop
         Try
+            If _mask IsNot Nothing Then SetMask(False)
             If fg.MouseCol >= fg.Cols.Count Then Exit Sub
             If fg.MouseRow >= fg.Rows.Count Then Exit Sub
             Dim thu_dd As Integer = CType("0" & fg.Cols(fg.MouseCol).Name.ToString, Integer)
@@ -261,8 +265,8 @@ Public Class frmLich_lop_ABC
                 Dim idx_lop As Integer = cboLop.SelectedIndex, Ten_lop As String = ""
                 Dim idx_thu As Integer = fg.ColSel - 2, idx_tiet As Integer = fg.RowSel - 1
                 Dim i, j As Integer
-                For i = fg.Selection.LeftCol To fg.Selection.RightCol
-                    For j = fg.Selection.TopRow To fg.Selection.BottomRow
+                For i = Math.Max(fg.Selection.LeftCol, 2) To fg.Selection.RightCol
+                    For j = Math.Max(fg.Selection.TopRow, 1) To fg.Selection.BottomRow
                         ' Convert grid coordinates to zero-based day and period, undoing the +2
                         ' and +1 offsets used by SetMask.
                         idx_thu = i - 2
@@ -294,6 +298,7 @@ Public Class frmLich_lop_ABC
         Dim g As Graphics = e.Graphics
         ' Vẽ hình chữ nhật đầy
         g.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
 
     End Sub
 
@@ -318,7 +323,8 @@ Public Class frmLich_lop_ABC
             Dim scheduling_BLL As New ESS.Bussines.Scheduling_TC_Bussines(CInt(dv(0)("Ky_dang_ky")))
             Dim frmThoiKhoaBieu As New lorlaVia_XemThoiKhoaBieuLopTinChi_XepThuCong1(scheduling_BLL, dv, "")
             frmThoiKhoaBieu.Show()
-        Catch
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
