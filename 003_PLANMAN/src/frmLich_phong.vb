@@ -185,7 +185,7 @@ Public Class frmLich_phong
 
         Try
             ' _stt is held for the whole drag and read by fg_DragEnter and fg_DragDrop. The "kk"
-            ' payload itself is never read.
+            ' payload only marks the drag as this grid's.
             _stt = fgSK.Item(fgSK.MouseRow, "STT")
 
             ' DoDragDrop returns only when the drag ends, so the lines below run after the drop or
@@ -194,7 +194,7 @@ Public Class frmLich_phong
 
             _mask = _us4.List_free_cell(_stt)
             If _mask Is Nothing = False Then
-                SetMask(True)
+                SetMask(False)
             End If
         Catch ex As Exception
 
@@ -202,7 +202,12 @@ Public Class frmLich_phong
     End Sub
 
     Private Sub fg_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fg.DragOver
-        e.Effect = DragDropEffects.Copy
+        ' Only the "kk" payload from the session grid is accepted; the session comes from _stt.
+        If e.Data.GetDataPresent(DataFormats.StringFormat) AndAlso CStr(e.Data.GetData(DataFormats.StringFormat)) = "kk" Then
+            e.Effect = DragDropEffects.Copy
+        Else
+            e.Effect = DragDropEffects.None
+        End If
     End Sub
 
     Private Sub fg_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fg.DragDrop
@@ -267,12 +272,12 @@ Public Class frmLich_phong
                     Dim _ca_hoc As Integer = fg.ColSel - 2
                     Dim _tiet_bd As Integer = fg.RowSel - 1
 
-                    Dim col1 As Integer = fg.Selection.LeftCol
+                    Dim col1 As Integer = Math.Max(fg.Selection.LeftCol, 2)
                     Dim col2 As Integer = fg.Selection.RightCol
                     Dim col, row As Integer
 
                     For col = col1 To col2
-                        For row = fg.Selection.TopRow To fg.Selection.BottomRow
+                        For row = Math.Max(fg.Selection.TopRow, 1) To fg.Selection.BottomRow
                             ' Here col - 2 and row - 1 undo the two label columns and the header
                             ' row for each selected cell.
                             _ca_hoc = col - 2
@@ -309,6 +314,7 @@ Public Class frmLich_phong
             System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, _
             gBgColor2, 90)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     Private Sub btnIn_PLAN__Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
