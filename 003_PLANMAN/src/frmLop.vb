@@ -60,6 +60,7 @@ Public Class frmLop
         brBrush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), _
             gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(brBrush, 0, 0, Me.Width, Me.Height)
+        brBrush.Dispose()
     End Sub
 
 #End Region
@@ -290,12 +291,14 @@ Public Class frmLop
                 Dim bll As New Bussines.DanhMuc_Bussines
                 Dim dt As New DataTable
                 ' Reloads the chuyên ngành list with only the rows whose ID_nganh is the selected
-                ' ngành. Any error here is swallowed and the list keeps its old items.
+                ' ngành. On an error the list is emptied and the message is shown.
                 dt = bll.DanhMuc_Load("dmChuyenNganh", "ID_chuyen_nganh", "Chuyen_nganh", "ID_nganh", cmbID_nganh.SelectedValue)
                 mdlCommon.FillCombo(cmbID_chuyen_nganh, dt)
             End If
         Catch ex As Exception
-
+            cmbID_chuyen_nganh.DataSource = Nothing
+            cmbID_chuyen_nganh.Items.Clear()
+            ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
