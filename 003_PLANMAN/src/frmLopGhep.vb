@@ -16,13 +16,13 @@ Public Class frmLopGhep
             mID_KH = ID_kh
             mHoc_ky = Hoc_ky
 
+            mobjLopGhep = objLopGhep
+            mAdd_new = Add_new
+
             Dim objKeHoachMonCT = New ESS.Bussines.KehoachMonChiTiet_BLL()
             ' The Tu_tuan and Den_tuan passed here are then given to the week-list query in
             ' LoadComboBox.
             objKeHoachMonCT.Load_PLAN_KeHoachKy(mHoc_ky, Nam_hoc, Tu_tuan, Den_tuan)
-
-            mobjLopGhep = objLopGhep
-            mAdd_new = Add_new
 
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -107,6 +107,7 @@ Public Class frmLopGhep
     Private Sub frmLopGhep_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim br As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
@@ -177,10 +178,12 @@ Public Class frmLopGhep
                     ' This works by index, so both week lists must hold the same weeks in the same
                     ' order. They do because both are filled by the same query. An offset past the
                     ' last week is clamped to the last item.
-                    If cmbTu_tuan.SelectedIndex + So_tuan < cmbDen_tuan.Items.Count Then
-                        cmbDen_tuan.SelectedIndex = cmbTu_tuan.SelectedIndex + So_tuan
-                    Else
-                        cmbDen_tuan.SelectedIndex = cmbDen_tuan.Items.Count - 1
+                    If So_tuan >= 0 Then
+                        If cmbTu_tuan.SelectedIndex + So_tuan < cmbDen_tuan.Items.Count Then
+                            cmbDen_tuan.SelectedIndex = cmbTu_tuan.SelectedIndex + So_tuan
+                        Else
+                            cmbDen_tuan.SelectedIndex = cmbDen_tuan.Items.Count - 1
+                        End If
                     End If
                 End If
             End If
@@ -224,6 +227,7 @@ Public Class frmLopGhep
             Dim dtb As DataTable = clsPH.DanhSachPhanPhongHocLyThuyet(CInt(IIf(optBo_mon.Checked, gobjUser.ID_khoa, 0)))
             FillCombo(cmbID_phong, dtb, "ID_phong", "Ten_phong")
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
