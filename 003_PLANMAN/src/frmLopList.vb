@@ -28,6 +28,7 @@ Public Class frmLopList
     Private Sub frmLop_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim myBrush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(myBrush, 0, 0, Width, Height)
+        myBrush.Dispose()
     End Sub
 
     ''' <summary>
