@@ -168,6 +168,7 @@ Partial Public Class frmMoLopVaPhanPhong
         Try
             PLANMAN.mdlCommon.ExportGirdControlToFile(grcDanhSach)
         Catch ex As Exception
+            Call Thongbao(ex.Message, MsgBoxStyle.Information)
 
         End Try
     End Sub
@@ -225,7 +226,7 @@ Partial Public Class frmMoLopVaPhanPhong
                         Dim ID_lop_tc As Object = rowTC("ID_lop_tc")
                         Dim ID_mon_tc As Object = rowTC("ID_mon_tc")
 
-                        Dim checkBanGhi = rowTC("ID_mon_tc")
+                        Dim checkBanGhi = rowTC("ID_mon")
 
                         If checkBanGhi = ID_mon Then
                             rowTC("Trang_thai") = "Môn này đang cùng môn với môn học của lớp tín chỉ, không cần chuyển"
