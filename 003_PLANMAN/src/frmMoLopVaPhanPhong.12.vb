@@ -118,6 +118,7 @@ ORDER BY c.Ten_mon, a.Ten_lop_hp, d.Tu_ngay, d.Thu", False, CacheConnect.CacheEx
             Dim frm As New lorlaVia_TraLog(70103)
             frm.Show()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
