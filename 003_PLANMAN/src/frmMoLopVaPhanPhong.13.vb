@@ -41,9 +41,8 @@ Partial Public Class frmMoLopVaPhanPhong
                 ' Rows are distinct on ID_mon_tc plus ID_co_so, so an offering selected under two
                 ' campus values is processed twice.
                 For i As Integer = 0 To dtLopUnique.Rows.Count - 1
-                    ' A failure inside one offering skips its remaining steps and moves to the
-                    ' next offering. Steps already run for that offering and for earlier offerings
-                    ' stay applied.
+                    ' A failure inside one offering stops the run and is reported. Steps already
+                    ' run for that offering and for earlier offerings stay applied.
                     Try
                         ' The copy keeps every column of the source offering except the campus,
                         ' which becomes the picked ID_co_so. The identity read back in the same
@@ -74,9 +73,10 @@ Partial Public Class frmMoLopVaPhanPhong
                             Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_mon_tc = " & ID_mon_tc_copy & " WHERE ID_lop_tc = " & dt(j)("ID_lop_tc"))
                         Next
                     Catch ex As Exception
+                        Throw
                     End Try
                 Next
-                ' Shown even when some offerings failed inside the loop. The grid is not refreshed
+                ' Shown only when every offering succeeded. The grid is not refreshed
                 ' here.
                 Thongbao("Thành công, hãy tải lại dữ liệu để kiểm tra lại thông tin đã cập nhật", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
@@ -121,7 +121,7 @@ Partial Public Class frmMoLopVaPhanPhong
             If DialogResult.No = MessageBox.Show("Bạn có muốn phân tự động phạm vi cho các lớp tín chỉ, hệ thống sẽ phân tự động cho các môn tín chỉ có số lượng lớp bằng số lượng lớp hành chính phải  học theo chương trình đào tạo ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then Exit Sub
 
             ' dtMon_LopHanhChinh_DaoTao must already be loaded. If it is Nothing, the next line
-            ' throws, the empty Catch takes it, and nothing is assigned.
+            ' throws, the Catch shows the error, and nothing is assigned.
             Dim dtMon_LopHanhChinh = dtMon_LopHanhChinh_DaoTao
             Dim dvMon_LopHanhChinh = dtMon_LopHanhChinh_DaoTao.DefaultView
             ' Pairs against the credit classes currently bound to the grid, in grid row order, not
@@ -153,6 +153,7 @@ Partial Public Class frmMoLopVaPhanPhong
             btnReload_Click(Nothing, Nothing)
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -259,7 +260,7 @@ Partial Public Class frmMoLopVaPhanPhong
                                 ' not for a whole list item.
                                 Dim drDiem = dtDiem.Select(String.Format("ID_sv = '{0}'", dr("ID_sv").ToString)).FirstOrDefault
                                 Dim Hoc_lai = 0
-                                If Not IsNothing(drDiem) Then
+                                If Not IsNothing(drDiem) AndAlso drDiem("Diem_chu").ToString <> "" Then
                                     'Học lại
                                     If "F,F+".Contains(drDiem("Diem_chu").ToString.ToUpper()) Then
                                         Hoc_lai = 1
