@@ -74,7 +74,7 @@ WHERE c.ID_lop IN(" & ID_lops & ") AND a.ID_mon = " & ID_mon, False, CacheConnec
 dbo.STU_DanhSach b ON b.ID_sv = a.ID_sv JOIN 
 dbo.PLAN_LopTinChi_TC c ON c.ID_lop_tc = a.ID_lop_tc JOIN 
 dbo.PLAN_MonTinChi_TC d ON d.ID_mon_tc = c.ID_mon_tc 
-WHERE c.Huy_lop = 0 AND a.Huy_dang_ky = 0 AND a.ID_lop_tc <> " & ID_lop_tc & " AND b.ID_lop IN (" & ID_lops & ")", False, CacheConnect.CacheExpiryTime.FiveMinutes)
+WHERE c.Huy_lop = 0 AND a.Huy_dang_ky = 0 AND d.ID_mon = " & ID_mon & " AND a.ID_lop_tc <> " & ID_lop_tc & " AND b.ID_lop IN (" & ID_lops & ")", False, CacheConnect.CacheExpiryTime.FiveMinutes)
                         Dim dtDangKyKhacThucHanh As DataTable = Connect.SelectTable("SELECT a.ID_sv, c.Ten_lop_hp, d.Ky_hieu_lop_tc  FROM dbo.STU_DanhSachLopTinChi a JOIN 
 dbo.STU_DanhSach b ON b.ID_sv = a.ID_sv JOIN 
 dbo.PLAN_LopTinChi_TC c ON c.ID_lop_tc = a.ID_lop_tc JOIN 
@@ -169,7 +169,8 @@ WHERE c.Huy_lop = 0 AND a.Huy_dang_ky = 0 AND c.ID_lop_lt > 0 AND c.ID_lop_lt = 
                     SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
 
                     ' Staff-chosen rows are enrolled without rerunning any check. A failing row is
-                    ' skipped silently, and the completion message still appears.
+                    ' skipped, and the number of failed rows is reported at the end.
+                    Dim soLoi As Integer = 0
                     For Each dr As DataRow In dtPhanHoi.Rows
                         Try
 
@@ -186,13 +187,20 @@ WHERE c.Huy_lop = 0 AND a.Huy_dang_ky = 0 AND c.ID_lop_lt > 0 AND c.ID_lop_lt = 
                             Connect.Execute(sqlSaveDangKy)
                             mdlCommon.SaveLogDangKyAndUpdateDonGia(dr("ID_sv"), dr("ID_lop_tc"), True)
                         Catch ex As Exception
+                            soLoi += 1
                         End Try
                     Next
                     SplashScreenManager.CloseForm(False)
-                    MessageBox.Show("Hoàn thành!!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    If soLoi > 0 Then
+                        MessageBox.Show("Có " & soLoi & " sinh viên đăng ký không thành công. Với lỗi này hãy báo lại kỹ thuật", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Else
+                        MessageBox.Show("Hoàn thành!!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
                 End If
             End If
         Catch ex As Exception
+            SplashScreenManager.CloseForm(False)
+            MessageBox.Show("Quá trình đăng ký bị dừng: " & ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
