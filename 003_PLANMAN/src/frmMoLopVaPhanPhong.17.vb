@@ -141,11 +141,11 @@ Partial Public Class frmMoLopVaPhanPhong
             Dim den_ngay As Date = getMaxFilter(dt, "Den_ngay")
             For Each drPrint As DataRow In dtPrint.Rows
                 ' The flag is read as a Boolean. A room row missing through the LEFT JOIN leaves
-                ' DBNull here, which raises a cast error and aborts the report in the Catch.
-                If drPrint("isNgoai_tinh") Then
-                    drPrint("Ten_loai_phong") = "* Tại " + gTieu_de_noi_ky
-                Else
+                ' DBNull here, which counts as a local room.
+                If Not IsDBNull(drPrint("isNgoai_tinh")) AndAlso drPrint("isNgoai_tinh") Then
                     drPrint("Ten_loai_phong") = "* Ngoài " + gTieu_de_noi_ky
+                Else
+                    drPrint("Ten_loai_phong") = "* Tại " + gTieu_de_noi_ky
                 End If
                 Dim drs As DataRow() = dt.Select("ID_lop_tc = " & drPrint("ID_lop_tc"))
                 If drs.Length > 0 Then
