@@ -320,7 +320,7 @@ ORDER BY d.Ten_co_so, a.Ten_lop_hp, f.Ten_mon", 1, cmbNamHoc.Text.Replace("'", "
 
             AddTieuDe(dt_co_so, "")
             AddTieuDe(dt_co_so, "Tieu_de1", "TỔNG HỢP SỐ LƯỢNG SINH VIÊN THỰC TẬP BỆNH VIỆN TẠI CÁC CƠ SỞ Y TẾ")
-            AddTieuDe(dt_co_so, "Tieu_de2", $"HỌC KỲ {ConvertToRoman(CInt(cmbHocKy.Text))} NĂM HỌC {cmbNamHoc.Text}")
+            AddTieuDe(dt_co_so, "Tieu_de2", $"NĂM HỌC {cmbNamHoc.Text}")
 
             ' The wait form is closed before the summary report is constructed and printed.
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
