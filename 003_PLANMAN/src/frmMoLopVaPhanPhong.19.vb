@@ -114,7 +114,7 @@ ORDER BY d.Ten_co_so, a.Ten_lop_hp, f.Ten_mon", 3, cmbNamHoc.Text.Replace("'", "
             AddTieuDe(data, "")
             AddTieuDe(data, "Tieu_de1", "TỔNG HỢP SỐ LƯỢNG SINH VIÊN THỰC TẬP CỘNG ĐỒNG")
             AddTieuDe(data, "Tieu_de2", "TẠI CÁC TRUNG TÂM Y TẾ")
-            AddTieuDe(data, "Tieu_de3", String.Format("HỌC KỲ {0} NĂM HỌC {1}", ConvertToRoman(cmbHocKy.Text), cmbNamHoc.Text))
+            AddTieuDe(data, "Tieu_de3", String.Format("NĂM HỌC {0}", cmbNamHoc.Text))
 
             ' The wait form is closed before the report opens. Finally closes it again for the
             ' error paths.
@@ -155,9 +155,9 @@ ORDER BY c.isNgoai_tinh DESC, d.Ten_co_so, m.Ten_lop, l.Ma_sv", cmbNamHoc.Text.R
             Dim dt As DataTable = Connect.SelectTable(query, False, CacheConnect.CacheExpiryTime.FiveMinutes)
             dt.Columns.Add("Loai_co_so")
             For Each row As DataRow In dt.Rows
-                ' A false value goes in group "I." and a true value in group "II.". The report
-                ' groups by this text.
-                If Not CBool(row("isNgoai_tinh").ToString) Then
+                ' A false or empty value goes in group "I." and a true value in group "II.". The
+                ' report groups by this text.
+                If String.IsNullOrEmpty(row("isNgoai_tinh").ToString) OrElse Not CBool(row("isNgoai_tinh").ToString) Then
                     row("Loai_co_so") = "I. Tại " & gTieu_de_noi_ky
                 Else
                     row("Loai_co_so") = "II. Ngoài " & gTieu_de_noi_ky
@@ -286,10 +286,11 @@ ORDER BY c.isNgoai_tinh, d.Ten_co_so, m.Ten_lop, l.Ma_sv", cmbNamHoc.Text.Replac
             For Each row As DataRow In data.Rows
                 Dim Tong_cong As Integer = 0
                 For Each r As DataRow In dsCoSo.Rows
+                    If String.IsNullOrEmpty(r("ID_co_so").ToString) Then Continue For
                     Dim SoLuong As Integer = 0
                     Dim dvSoLuong As DataTable = SelectToTable(dt, String.Format("ID_chuyen_nganh = {0} AND ID_lop = {1} AND ID_co_so = {2}", row("ID_chuyen_nganh"), row("ID_lop"), r("ID_co_so")))
-                    ' The count is the number of joined rows for this major, class and site.
-                    SoLuong = dvSoLuong.Rows.Count
+                    ' The count is the number of distinct students for this major, class and site.
+                    SoLuong = dvSoLuong.DefaultView.ToTable(True, "Ma_sv").Rows.Count
                     row("CS." & r("ID_co_so")) = SoLuong
                     Tong_cong += SoLuong
                 Next
