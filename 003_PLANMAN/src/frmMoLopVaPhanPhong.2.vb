@@ -247,7 +247,7 @@ Partial Public Class frmMoLopVaPhanPhong
         If Not Me.mID_khoa = 0 Then sFilter &= " AND ID_khoa=" & Me.mID_khoa
         If Not Me.mKhoa_hoc = 0 Then sFilter &= " AND Khoa_hoc=" & Me.mKhoa_hoc
         If Not Me.mID_chuyen_nganh = 0 Then sFilter &= " AND ID_chuyen_nganh=" & Me.mID_chuyen_nganh
-        If Not mID_lops = "" Then
+        If mID_lops <> "0" And mID_lops <> "" Then
             sFilter &= " AND ID_lop IN (" & mID_lops & ")"
         End If
         ' The filter goes on a copy's view so the RowFilter is not left set on dtLopHanhChinh.
