@@ -80,11 +80,11 @@ Partial Public Class frmMoLopVaPhanPhong
                 End If
             Next
 
-            ' An empty reply, as from Cancel, groups by subject and "2" by lecturer; any other
-            ' reply, including the default "1", passes an empty Order_by.
+            ' An empty reply, as from Cancel, or the default "1" groups by subject and "2" by
+            ' lecturer; any other reply passes an empty Order_by.
             Dim Nhom As String = InputBox("1. Nhóm theo môn học" & vbCrLf & "2. Nhóm theo giảng viên", "Lựa chọn nhóm theo", 1)
             Dim Order_by As String = ""
-            If Nhom = "" Then
+            If Nhom = "" OrElse Nhom = "1" Then
                 Order_by = "Ten_mon_ky_hieu"
             ElseIf Nhom = "2" Then
                 Order_by = "Ho_ten"
