@@ -163,7 +163,7 @@ Partial Public Class frmMoLopVaPhanPhong
             ' The sheet is 3 leading columns, then one per faculty and one per cohort, then 4
             ' totals. With 2 faculties and 3 cohorts that is 7 + 2 + 3 = 12 columns, the width
             ' used for the title merge and the border.
-            Dim pk As ExcelPackage = New ExcelPackage
+            Using pk As ExcelPackage = New ExcelPackage
             Dim ws As ExcelWorksheet = pk.Workbook.Worksheets.Add("Tổng hợp dự kiến mở lớp")
             ws.Cells.Style.Font.Name = "Times New Roman"
             ws.Cells.Style.Font.Size = "12"
@@ -269,9 +269,11 @@ Partial Public Class frmMoLopVaPhanPhong
                 ' Opens the saved file with the program Windows associates with .xlsx.
                 System.Diagnostics.Process.Start(save_dlg.FileName)
             End If
+            End Using
 
         Catch ex As Exception
-
+            SplashScreenManager.CloseForm(False)
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
