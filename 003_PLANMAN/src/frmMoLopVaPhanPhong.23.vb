@@ -125,6 +125,7 @@ Partial Public Class frmMoLopVaPhanPhong
                                                 ID_chuyen_nganh))
 
                             Catch ex As Exception
+                                Throw
                             End Try
                         End If
                     Next
