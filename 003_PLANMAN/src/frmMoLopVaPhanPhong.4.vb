@@ -54,6 +54,7 @@ Partial Public Class frmMoLopVaPhanPhong
                         Dim So_phong As String = row("So_phong")
 
                         Dim index As Integer = hitInfo.RowHandle
+                        If hitInfo.Column Is Nothing Then Exit Sub
                         Dim FieldName = hitInfo.Column.FieldName
                         ' A room applies only when dropped on the Ten_phong column. The lower-case
                         ' match ignores the column's casing, and FieldName is written back
@@ -108,14 +109,14 @@ Partial Public Class frmMoLopVaPhanPhong
             Dim ListTruong As String = "tu_tuan,den_tuan,id_cb,id_phong,so_sv_max,so_sv_min,he_so,hesoduongxa,he_so_ngoai_gio,so_hoc_trinh,ten_lop_tc,tong_tiet,is_mienhoc,tu_nguyen,ca_hoc,id_co_so,loai_lop,ky_hieu_lop_tc,isLop_chat_luong_cao,so_tin_chi_lt,so_tin_chi_th"
             Dim ListTruongHeSo As String = "he_so,he_so_ngoai_gio"
             Dim lstTruongCheck As List(Of String) = ListTruong.ToLower.Split(",").ToList
-            Dim lstTruongHeSo As List(Of String) = ListTruong.ToLower.Split(",").ToList
+            Dim lstTruongHeSo As List(Of String) = ListTruongHeSo.ToLower.Split(",").ToList
             If lstTruongCheck.Contains(e.Column.FieldName.ToLower) Then
                 ' Changed is not in ListTruong, so setting it here does not fire this handler
                 ' again for a listed field.
                 bgrvDanhSach.SetRowCellValue(e.RowHandle, "Changed", True)
+                misDataChanged = True
                 If lstTruongHeSo.Contains(e.Column.FieldName.ToLower) Then
                     bgrvDanhSach.SetRowCellValue(e.RowHandle, "isChangedHeSo", True)
-                    misDataChanged = True
                 End If
                 ' The edited value is copied to every other ticked row, which lets one edit apply
                 ' to a whole selection. The edited row is excluded by its ID_lop_tc.
@@ -316,7 +317,7 @@ Partial Public Class frmMoLopVaPhanPhong
                             dt.Rows(i)("ID_cb") = dtGiaoVienVL1.Rows(0)("ID_cb").ToString
                             dt.Rows(i)("Ho_ten") = dtGiaoVienVL1.Rows(0)("Ho_ten").ToString
                             dt.Rows(i)("Ma_cb") = dtGiaoVienVL1.Rows(0)("Ma_cb").ToString
-                            Dim rowUpdate = dtGiaovienUutien.Select("ID_cb='" & Rows_gctcs(0)("ID_cb").ToString & "'")
+                            Dim rowUpdate = dtGiaovienUutien.Select("ID_cb='" & dtGiaoVienVL1.Rows(0)("ID_cb").ToString & "'")
                             If IsNumeric(rowUpdate(0)("So_lop_da_day")) Then
                                 rowUpdate(0)("So_lop_da_day") += 1
                             Else
