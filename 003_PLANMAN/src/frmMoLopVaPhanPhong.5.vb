@@ -31,7 +31,7 @@ Partial Public Class frmMoLopVaPhanPhong
             ' Scroll and focus positions are read before rebinding so they can be restored after
             ' the new DataSource resets them.
             Dim MasterTop As Integer = grvDaoTao.TopRowIndex
-            Dim MasterFocus As Integer = grvDanhSach.FocusedRowHandle
+            Dim MasterFocus As Integer = grvDaoTao.FocusedRowHandle
             Dim DetailTop As Integer = grvDaoTaoChuaChon.TopRowIndex
             Dim DetailFocus As Integer = grvDaoTaoChuaChon.FocusedRowHandle
             Dim ID_Mon As Integer = bgrvDanhSach.GetFocusedDataRow.Item("ID_mon").ToString()
@@ -119,6 +119,7 @@ Partial Public Class frmMoLopVaPhanPhong
                 grvGiaoVien.ExpandAllGroups()
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -314,6 +315,11 @@ Partial Public Class frmMoLopVaPhanPhong
             ' example, "_" then ",5" then ",7" gives "_,5,7", which becomes "5,7". With no rows it
             ' becomes "".
             ID_dts = ID_dts.Replace("_,", "").Replace("_", "")
+            For k As Integer = 0 To dtSouce.Rows.Count - 1
+                If dtSouce.Rows(k)("Chon").ToString.ToLower = "true" Then
+                    ID_Lop_tc = ID_Lop_tc & "," & dtSouce.Rows(k)("ID_lop_tc").ToString()
+                End If
+            Next
             Dim mstrInSert As String = "Update PLAN_LopTinChi_TC set ID_dts='" & ID_dts & "', ID_lops='" & ID_Lops & "' where ID_lop_tc IN(" & ID_Lop_tc & ")"
             ESSConnect.Connect.Execute(mstrInSert)
 
@@ -332,6 +338,7 @@ Partial Public Class frmMoLopVaPhanPhong
             ' class grids from the updated ID_lops.
             bgrvDanhSach_FocusedRowChanged(Nothing, Nothing)
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub RepositoryItemButtonEdit_Chon_Click(sender As Object, e As EventArgs) Handles RepositoryItemButtonEdit_Chon.ButtonClick
@@ -389,6 +396,7 @@ Partial Public Class frmMoLopVaPhanPhong
             Next
             bgrvDanhSach_FocusedRowChanged(Nothing, Nothing)
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
