@@ -71,7 +71,7 @@ Partial Public Class frmMoLopVaPhanPhong
                                     If DialogResult.Yes = MessageBox.Show("Lớp " & dtChon.Rows(i).Item("Ten_lop_tc") & " này đã có sinh viên đăng ký, không thể xóa lớp này?, nhấn Yes để tiếp tục xóa các lớp còn lại, nhấn No để thoát tiến trình xóa!", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Information) Then
                                         Continue For
                                     End If
-                                    Exit Sub
+                                    Exit For
                                 Else
                                     ' Only classes with zero enrolled students reach the delete,
                                     ' and every delete is logged with the class name and id.
@@ -125,6 +125,7 @@ Partial Public Class frmMoLopVaPhanPhong
                 Thongbao("Hãy chọn đợt", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
