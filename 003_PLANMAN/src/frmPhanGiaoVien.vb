@@ -66,6 +66,7 @@ Public Class frmPhanGiaoVien
     Private Sub frmPhanGiaoVien_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
         Try

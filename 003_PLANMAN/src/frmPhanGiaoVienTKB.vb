@@ -58,6 +58,7 @@ Public Class frmPhanGiaoVienTKB
     Private Sub frmPhanGiaoVien_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim myBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Width, Height)
+        myBrush.Dispose()
     End Sub
     Private Sub cmbID_bm_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbID_bm.SelectedIndexChanged
         Dim Column As DataView

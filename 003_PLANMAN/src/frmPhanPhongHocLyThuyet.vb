@@ -226,6 +226,7 @@ Public Class frmPhanPhongHocLyThuyet
         ' An angle of 90 degrees gives a top-to-bottom gradient over the whole form.
         b = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0!)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
     Private Sub frmPhanPhongHoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -231,6 +231,7 @@ Public Class frmPhanPhongHocThucHanh
         Dim linearBrush As Drawing.Drawing2D.LinearGradientBrush
         linearBrush = New Drawing.Drawing2D.LinearGradientBrush(New Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(linearBrush, 0, 0, Me.Width, Me.Height)
+        linearBrush.Dispose()
     End Sub
 
     Private Sub frmPhanPhongHoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

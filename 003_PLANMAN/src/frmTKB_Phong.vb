@@ -122,6 +122,7 @@ Partial Public Class frmTKB_Phong
         ' An angle of 90 makes the gradient run top to bottom over the whole form.
         Dim B As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(B, 0, 0, Me.Width, Me.Height)
+        B.Dispose()
     End Sub
 
     Private Sub txtHei_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtHei.KeyDown

@@ -192,6 +192,7 @@ Public Class frmTKB_giaovien
         ' An angle of 90 degrees runs the gradient from top to bottom over the whole form.
         Dim brs As New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brs, 0, 0, Me.Width, Me.Height)
+        brs.Dispose()
     End Sub
 
     Private Sub txtHei_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtHei.KeyDown

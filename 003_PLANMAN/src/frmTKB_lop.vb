@@ -170,6 +170,7 @@ Public Class frmTKB_lop
         ' Fill the form with a gradient.
         Dim gGraphicObject As Brush = New LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(gGraphicObject, 0, 0, Width, Height)
+        gGraphicObject.Dispose()
 
     End Sub
 

@@ -33,6 +33,7 @@ Public Class frmTKB_manual
         ' Angle 90 makes the gradient run top to bottom over the whole form.
         Dim br = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
     '=========================
 

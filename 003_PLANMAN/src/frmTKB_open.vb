@@ -59,6 +59,7 @@ Public Class frmTKB_open
         ' An angle of 90 fills top to bottom from gBgColor1 to gBgColor2.
         Dim oBrush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
 
     Public ReadOnly Property ID_KH() As Integer

@@ -72,6 +72,7 @@ Public Class frmThoiKhoaBieuMain_GiaoVien
         'Vẽ background
         Dim curBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(curBrush, 0, 0, Me.Width, Me.Height)
+        curBrush.Dispose()
     End Sub
 
     Private Sub frmTKB_Auto_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing

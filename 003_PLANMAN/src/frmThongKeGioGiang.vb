@@ -47,6 +47,7 @@ Public Class frmThongKeGioGiang
     Private Sub frmTimKiem_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim bgBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        bgBrush.Dispose()
     End Sub
 
     Private Sub frmThongKeGioGiang_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown

@@ -497,6 +497,7 @@ Public Class frmTimKiem
     Private Sub frmTimKiem_Paint(sender As Object, e As PaintEventArgs) Handles MyBase.Paint
         Dim br As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     Private Sub frmTimKiem_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown

@@ -25,6 +25,7 @@ Public Class lorlaVia_CheckMonHoc_TheoBoMon
     Private Sub lorlaVia_CheckMonHoc_TheoBoMon_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim bgBrush As System.Drawing.Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        bgBrush.Dispose()
     End Sub
 
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click

@@ -649,6 +649,7 @@ Public Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
     Private Sub lorlaVia_DangKyLopTinChi_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim brs As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brs, 0, 0, Me.Width, Me.Height)
+        brs.Dispose()
     End Sub
     ''' <summary>
     ''' Registers every ticked student into every ticked section. Failures are gathered into a table

@@ -87,6 +87,7 @@ Public Class lorlaVia_DuyetDangKyTinChi
         Dim brush As System.Drawing.Brush
         brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     ''' <summary>

@@ -68,6 +68,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
     Private Sub frmTKB_Auto_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim gb As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(gb, 0, 0, Me.Width, Me.Height)
+        gb.Dispose()
     End Sub
 
     ''' <summary>

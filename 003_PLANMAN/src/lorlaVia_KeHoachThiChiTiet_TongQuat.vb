@@ -24,6 +24,7 @@ Public Class lorlaVia_KeHoachThiChiTiet_TongQuat
         ' The 90-degree angle runs the gradient vertically.
         brBackground = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(brBackground, 0, 0, Me.Width, Me.Height)
+        brBackground.Dispose()
     End Sub
 
 

@@ -50,6 +50,7 @@ Public Class lorlaVia_KeHoachThi_LapKeHoachChiTiet_HPTinChi
     Private Sub lorlaVia_KeHoachThi_HocPhanTinCHi_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim mBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(mBrush, 0, 0, Me.Width, Me.Height)
+        mBrush.Dispose()
     End Sub
     Private Sub cmbID_mon_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_mon.SelectedIndexChanged
         Try

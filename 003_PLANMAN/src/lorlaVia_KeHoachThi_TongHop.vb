@@ -28,5 +28,6 @@ Public Class lorlaVia_KeHoachThi_TongHop
 
         ' Tô màu nền form
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 End Class

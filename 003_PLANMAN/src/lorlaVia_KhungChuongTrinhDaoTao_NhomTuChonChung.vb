@@ -47,6 +47,7 @@ Public Class lorlaVia_KhungChuongTrinhDaoTao_NhomTuChonChung
     Private Sub lorlaVia_ChuongTrinhDaoTaoMonChon_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim b As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
     Private Sub cmbNhom_tu_chon_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbNhom_tu_chon_chung.SelectedIndexChanged

@@ -34,6 +34,7 @@ Public Class lorlaVia_KiemTraRangBuocHocPhan
     Private Sub lorlaVia_KiemTraRangBuocHocPhan_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim tmpBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(tmpBrush, 0, 0, Me.Width, Me.Height)
+        tmpBrush.Dispose()
     End Sub
 
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_

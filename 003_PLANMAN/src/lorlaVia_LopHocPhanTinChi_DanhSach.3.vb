@@ -101,6 +101,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         ' full form size.
         br = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
     Private Sub cmbKy_dang_ky_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Terms of 0 or below are ignored.

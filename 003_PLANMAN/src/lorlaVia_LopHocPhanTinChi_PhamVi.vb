@@ -130,6 +130,7 @@ Public Class lorlaVia_LopHocPhanTinChi_PhamVi
         ' at the bottom.
         Dim Brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(Brush, 0, 0, Me.Width, Me.Height)
+        Brush.Dispose()
     End Sub
     Private Sub lorlaVia_LopTinChiNew_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is on, so the form receives Delete before the focused control does.

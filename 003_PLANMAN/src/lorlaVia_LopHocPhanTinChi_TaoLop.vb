@@ -250,6 +250,7 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
         ' at the bottom.
         Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
     Private Sub lorlaVia_LopTinChiNew_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so Delete reaches the form even when a child control has focus.

@@ -50,6 +50,7 @@ Public Class lorlaVia_LopHocPhanTinChi_ThemLop
     Private Sub lorlaVia_LopTinChi_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim lgBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(lgBrush, 0, 0, Me.Width, Me.Height)
+        lgBrush.Dispose()
     End Sub
     'Thoát
     Private Sub cmdClose_Click(sender As Object, e As EventArgs) Handles cmdClose.Click

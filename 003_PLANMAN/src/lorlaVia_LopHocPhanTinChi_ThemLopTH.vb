@@ -60,6 +60,7 @@ Public Class lorlaVia_LopHocPhanTinChi_ThemLopTH
     Private Sub lorlaVia_LopTinChi_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click

@@ -53,6 +53,7 @@ Public Class lorlaVia_MoHocKyDangKy
                             New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), _
                             gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(mybrush, 0, 0, Me.Width, Me.Height)
+        mybrush.Dispose()
     End Sub
     Private Sub cmdClose_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
         Me.Tag = "0"

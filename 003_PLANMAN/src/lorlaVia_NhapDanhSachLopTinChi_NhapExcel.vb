@@ -35,6 +35,7 @@ Public Class lorlaVia_NhapDanhSachLopTinChi_NhapExcel
         Dim brsh As Brush
         brsh = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(brsh, 0, 0, Me.Width, Me.Height)
+        brsh.Dispose()
     End Sub
 
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click

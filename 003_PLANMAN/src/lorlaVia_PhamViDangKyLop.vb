@@ -36,6 +36,7 @@ Public Class lorlaVia_PhamViDangKyLop
         Dim mBrush As Brush
         mBrush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(mBrush, 0, 0, Me.Width, Me.Height)
+        mBrush.Dispose()
     End Sub
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_
         Try

@@ -36,6 +36,7 @@ Public Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
         Dim aBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90.0F)
         Dim aGraphics As Graphics = e.Graphics
         aGraphics.FillRectangle(aBrush, 0, 0, Width, Height)
+        aBrush.Dispose()
     End Sub
 
     ''' <summary>

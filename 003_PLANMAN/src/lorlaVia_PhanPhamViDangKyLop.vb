@@ -43,6 +43,7 @@ Public Class lorlaVia_PhanPhamViDangKyLop
     Private Sub lorlaVia_PhamViDangKyLop_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
         Dim gr As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(gr, 0, 0, Me.Width, Me.Height)
+        gr.Dispose()
     End Sub
     ''' <summary>
     ''' Returns True on the first row matching both IDs. An empty view returns False.

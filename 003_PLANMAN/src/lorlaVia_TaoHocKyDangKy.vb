@@ -73,6 +73,7 @@ Public Class lorlaVia_TaoHocKyDangKy
         ' A 90-degree angle runs the gradient from top to bottom.
         mbr = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(mbr, 0, 0, Me.Width, Me.Height)
+        mbr.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click

@@ -32,6 +32,7 @@ Public Class lorlaVia_TaoHocKyDangKy_SuaMoTa
         Dim LGBrush As Brush
         LGBrush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(LGBrush, 0, 0, Me.Width, Me.Height)
+        LGBrush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click

@@ -49,6 +49,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi
         Dim B As System.Drawing.Brush
         B = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(B, 0, 0, Me.Width, Me.Height)
+        B.Dispose()
     End Sub
     ''' <summary>
     ''' Builds the settings object from the controls; the caller should use it only after Thoat is

@@ -71,6 +71,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChiItem
         Dim b As Brush
         b = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
 #Region "Functions"

@@ -43,6 +43,7 @@ Public Class lorlaVia_ThoiKhoaBieuXepThuCong
     Private Sub lorlaVia_Lich_lop_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim bg As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(bg, 0, 0, Me.Width, Me.Height)
+        bg.Dispose()
     End Sub
     Private Sub cmdClose_Click(sender As Object, e As EventArgs) Handles cmdClose.Click
         Me.Close()

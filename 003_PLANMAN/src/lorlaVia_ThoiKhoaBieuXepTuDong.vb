@@ -6,6 +6,7 @@ Public Class lorlaVia_ThoiKhoaBieuXepTuDong
         ' An angle of 90 degrees runs the gradient from top to bottom.
         Dim b As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click

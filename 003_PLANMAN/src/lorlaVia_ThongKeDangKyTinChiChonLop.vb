@@ -38,6 +38,7 @@ Public Class lorlaVia_ThongKeDangKyTinChiChonLop
         ' gBgColor2.
         Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(Brush, 0, 0, Me.Width, Me.Height)
+        Brush.Dispose()
     End Sub
 
 

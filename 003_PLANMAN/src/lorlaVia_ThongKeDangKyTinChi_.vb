@@ -28,6 +28,7 @@ Public Class lorlaVia_ThongKeDangKyTinChi_
         ' The 90 angle makes the gradient run top to bottom across the whole form.
         Dim brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(brush, 0, 0, Width, Height)
+        brush.Dispose()
     End Sub
 
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_

@@ -35,6 +35,7 @@ Public Class lorlaVia_ThongKeDangKy_CoVanHocTap
         br = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90)
 
         e.Graphics.FillRectangle(br, 0, 0, Width, Height)
+        br.Dispose()
 
     End Sub
 

@@ -25,6 +25,7 @@ Public Class lorlaVia_ThongKeDangKy_HuyDangKy
         ' At 90 degrees the gradient runs from top to bottom over the whole form.
         Dim br As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_
         Try

@@ -73,6 +73,7 @@ Public Class lorlaVia_ThongKeDangKy_SoLieuDuBao
         ' at the bottom.
         Dim br As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     Private Sub lorlaVia_ThongKeSoLieuDuBao_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown

@@ -14,6 +14,7 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
         ' An angle of 90 runs the gradient from gBgColor1 at the top to gBgColor2 at the bottom.
         gBrush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(gBrush, 0, 0, Me.Width, Me.Height)
+        gBrush.Dispose()
     End Sub
     Private Sub lorlaVia_ThongKeHocLai_caiThien_MoLop_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 

@@ -67,6 +67,7 @@ Public Class lorlaVia_XemThoiKhoaBieu
     Private Sub frmTKB_Auto_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim myBrush As New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
     ''' <summary>
     ''' Cancel is never set, so the form closes whether or not the user chooses to save.

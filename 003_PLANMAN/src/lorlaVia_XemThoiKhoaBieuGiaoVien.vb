@@ -30,6 +30,7 @@ Public Class lorlaVia_XemThoiKhoaBieuGiaoVien
 
         b = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0!)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
     Private Sub show_giaovien(ByVal dt As DataTable)

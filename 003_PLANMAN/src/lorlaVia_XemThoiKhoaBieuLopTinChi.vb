@@ -45,6 +45,7 @@ Public Class lorlaVia_XemThoiKhoaBieuLopTinChi
     Private Sub lorlaVia_Lich_gv_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim gBr As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(gBr, 0, 0, Me.Width, Me.Height)
+        gBr.Dispose()
     End Sub
 
     Private Sub show_lop(ByVal dt As DataTable)

@@ -43,6 +43,7 @@ Public Class lorlaVia_XemThoiKhoaBieuLopTinChi_XepThuCong1
                                            New Rectangle(0, 0, Width, Height), _
                                            gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(brBgColor, 0, 0, Width, Height)
+        brBgColor.Dispose()
     End Sub
     Private Sub show_lop(ByVal dt As DataTable)
 

@@ -45,6 +45,7 @@ Public Class lorlaVia_XemThoiKhoaBieuPhongHoc
     Private Sub lorlaVia_Lich_gv_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim brush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Width, Height)
+        brush.Dispose()
 
     End Sub
 
