@@ -403,4 +403,33 @@ Public Class KeHoachCreditClassTests
             DeletePlan(namHoc, p)
         End Try
     End Sub
+
+    ' The school's other version of the screen (frmKeHoachMonChiTietListVALLALIN): a plan of two theory credit classes
+    ' that already has one gets only the one missing, without following the progress.
+    <Fact>
+    Public Sub KeHoachMonChiTietVALLALIN_CreatesOnlyThePlansMissingCreditClasses()
+        Const namHoc As String = "2182-2183"
+        Dim p = NewPlan(namHoc, "TC12")
+        Connect.Execute("UPDATE PLAN_KeHoachMon SET So_lop_LT = 2 WHERE ID_kh_mon = " & p(3))
+        Dim idMonTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, ID_co_so_dao_tao) VALUES (" & p(2) & ", " & p(0) & ", " & p(7) & ")")
+        Connect.Execute("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, ID_kh_mon, ID_cb, ID_phong, isThuc_hanh, STT_lop, Tu_tuan, Den_tuan) VALUES (" & idMonTc & ", N'TC12-LHP', N'" & p(1) & "', " & p(3) & ", N'', 0, 0, 1, 1, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmKeHoachMonChiTietListVALLALIN(), modals = Answer(seen, Function(d)
+                                                                                          If Not TypeOf d Is frmKeHoachMonChiTietOpenVALLALIN Then Return False
+                                                                                          CType(d, frmKeHoachMonChiTietOpenVALLALIN).luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                                                          CType(d, frmKeHoachMonChiTietOpenVALLALIN).cmdOpen.PerformClick()
+                                                                                          Return True
+                                                                                      End Function)
+                frm.Show()
+                frm.cmdOpen.PerformClick()
+                frm.luDot.EditValue = p(0)
+                frm.btnTaoLopTinChiKhongCanTienDo.PerformClick()
+            End Using
+            Assert.Equal(2, Classes(p(0)).Count)
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
 End Class
