@@ -270,10 +270,10 @@ Partial Public Class frmTKB_Phong
                     Dim idx_ca As Integer = fg.RowSel - 1
 
                     Dim col1 As Integer
-                    For col1 = fg.Selection.LeftCol To fg.Selection.RightCol
+                    For col1 = Math.Max(fg.Selection.LeftCol, 2) To fg.Selection.RightCol
                         'row
                         Dim r1 As Integer
-                        For r1 = fg.Selection.TopRow To fg.Selection.BottomRow
+                        For r1 = Math.Max(fg.Selection.TopRow, 1) To fg.Selection.BottomRow
                             idx_thu = col1 - 2
                             idx_ca = r1 - 1
                             If us4.Loai_sk_phong(idx_phong, idx_thu, idx_ca) <> 0 Then ' Chỉ đổi mỗi sự kiện trong lich mới

@@ -155,9 +155,9 @@ Public Class frmTKB_giaovien
                     Dim str As Object = ""
                     Dim thu As Integer = fg.ColSel - 2
                     Dim tiet As Integer = fg.RowSel - 1
-                    Dim left_col As Integer = fg.Selection.LeftCol
+                    Dim left_col As Integer = Math.Max(fg.Selection.LeftCol, 2)
                     Dim right_col As Integer = fg.Selection.RightCol
-                    Dim topMost As Integer = fg.Selection.TopRow
+                    Dim topMost As Integer = Math.Max(fg.Selection.TopRow, 1)
                     Dim bottomMost As Integer = fg.Selection.BottomRow
                     Dim row As Integer
                     Dim col As Integer

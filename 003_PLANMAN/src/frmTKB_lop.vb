@@ -135,12 +135,12 @@ Public Class frmTKB_lop
                     Dim NoiDung As String = ""
                     Dim thu As Integer = (fg.ColSel - 2)
                     Dim tiet As Integer = fg.RowSel - 1
-                    Dim Col1 As Integer = fg.Selection.LeftCol
+                    Dim Col1 As Integer = Math.Max(fg.Selection.LeftCol, 2)
                     Dim Col2 As Integer = fg.Selection.RightCol
-                    ' Every cell in the selection is cleared. The header and fixed-column check
-                    ' above looks only at the cursor cell.
+                    ' Every data cell in the selection is cleared; the header row and the label
+                    ' columns are left out even where the selection starts in them.
                     For j As Integer = Col1 To Col2
-                        Dim Row1 As Integer = fg.Selection.TopRow
+                        Dim Row1 As Integer = Math.Max(fg.Selection.TopRow, 1)
                         Dim Row2 As Integer = fg.Selection.BottomRow
                         For i As Integer = Row1 To Row2
                             thu = j - 2
