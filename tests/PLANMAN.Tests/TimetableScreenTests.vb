@@ -216,4 +216,23 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
+    ' The theory subjects' spread (frmLichPhanBoMonHocLyThuyet, opened from the manual credit timetables): the term's sections
+    ' of the week by day and block of periods, less those whose code holds an excluded code; a trailing comma excludes no more.
+    <Fact>
+    Public Sub LichPhanBoMonHocLyThuyet_CountsTheWeeksSectionsByDayAndPeriods_WithATrailingCommaInTheExcludedCodes()
+        Dim ids = TimetableGridTests.MakePlan(2092)
+        Dim tc = MakeCreditClass(ids)
+        Try
+            Using frm As New frmLichPhanBoMonHocLyThuyet("Lý thuyết", 0, tc(0), 1)
+                frm.Show()
+                frm.TextBox1.Text = "GDQP, TN,"
+                frm.btnReload.PerformClick()
+                Assert.Equal("1", CStr(CType(frm.GridControl1.DataSource, DataTable).Rows(0)("Thu_1")))
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
