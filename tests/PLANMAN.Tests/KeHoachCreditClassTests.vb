@@ -171,6 +171,54 @@ Public Class KeHoachCreditClassTests
         End Try
     End Sub
 
+    ' Made again for the chosen plan (one theory and two practice credit classes), only the credit class it lacks is
+    ' made; each practice class takes the number after every class of its name.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_MakesOnlyTheChosenPlansMissingCreditClasses_EachWithANumberOfItsOwn()
+        Const namHoc As String = "2186-2187"
+        Dim p = NewPlan(namHoc, "TC14")
+        Connect.Execute("UPDATE PLAN_KeHoachMon SET So_top = 2 WHERE ID_kh_mon = " & p(3))
+        Dim names = Function() Connect.SelectTable("SELECT l.Ten_lop_hp, l.isThuc_hanh FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & p(0) & " ORDER BY l.Ten_lop_hp").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToList()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
+                frm.barTaoLopTcChiDinh.PerformClick()
+                Assert.Equal({"TC14-M_1|False", "TC14-M_2|True", "TC14-M_3|True"}, names())
+                Dim last = "(SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE Ten_lop_hp = N'TC14-M_3')"
+                Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN " & last)
+                Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc IN " & last)
+                frm.barTaoLopTcChiDinh.PerformClick()
+            End Using
+            Assert.Equal({"TC14-M_1|False", "TC14-M_2|True", "TC14-M_3|True"}, names())
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
+    ' Sessions made anew for the chosen plan leave alone the credit class of another class whose id begins with the
+    ' plan's class id.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_MakesSessionsAnewOnlyForTheCreditClassesOfThePlansClass()
+        Const namHoc As String = "2188-2189"
+        Dim p = NewPlan(namHoc, "TC15")
+        Dim tc = NewCreditClass(p, "TC15-LHP")
+        Dim other = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, ID_kh_mon, ID_cb, ID_phong, isThuc_hanh, STT_lop, Tu_tuan, Den_tuan) SELECT ID_mon_tc, N'TC15-KHAC', N'" & p(1) & "1', 0, N'', 0, 0, 2, 1, 1 FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc)
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & other & ", 2, 1, 4, 1, 1)")
+        Dim before = Sessions(other)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
+                frm.barTaoSuKienMoiChoLopChiDinh.PerformClick()
+            End Using
+            Assert.NotEmpty(Sessions(tc))
+            Assert.Equal(before, Sessions(other))
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
     ' The sessions of the chosen plans' credit classes: added to fill the plan's weeks, made anew with the plan's
     ' lecturer and room; and the classes given the plan's lecturer and room, and their weeks and periods a week from
     ' their sessions.
