@@ -3,8 +3,11 @@ Imports DevExpress.XtraReports.UI
 Public Class rpt_TongHop_GioGiang_Sub
     Dim i As Integer = 0
     ''' <summary>
-    ''' Numbering continues across prints of one instance, since i is never reset.
+    ''' Numbering starts again at 1 each time the sub-report prints, once per lecturer.
     ''' </summary>
+    Private Sub Report_BeforePrint(sender As Object, e As Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        i = 0
+    End Sub
     Private Sub Detail_BeforePrint(sender As Object, e As Drawing.Printing.PrintEventArgs) Handles Detail.BeforePrint
         i += 1
         STT.Text = i
