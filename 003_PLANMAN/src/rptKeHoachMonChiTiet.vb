@@ -892,6 +892,9 @@ Public Class rptKeHoachMonChiTiet
         ' must hold every ID_lop that dtSource uses.
         _dtLop = Connect.SelectTable("Select ID_lop, Ten_lop FROM STU_lop", False, CacheConnect.CacheExpiryTime.FiveMinutes)
         Me.DataSource = dtSource
+        ' This groups rows by ID_lop. The per-group running sums and the per-class row numbers
+        ' restart at each class.
+        Me.GroupHeader1.GroupFields.Add(New GroupField("ID_lop"))
         Me.Hoc_ky_nam_hoc.Text = tieuDe.ToUpper()
         ' This must run before DrawContet, because AddSumReport reads Ten_Don_vi.Text to decide
         ' whether the report-wide week totals get a summary.
@@ -1039,17 +1042,6 @@ Public Class rptKeHoachMonChiTiet
                 AddSumReport(ssSo_ca)
             End If
         End If
-    End Sub
-
-    Private Sub GroupHeader1_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles GroupHeader1.BeforePrint
-        Try
-            ' This groups rows by ID_lop. The per-group running sums and the per-class row numbers
-            ' restart at each class. Any exception from adding the field is ignored.
-            Me.GroupHeader1.GroupFields.Add(New GroupField("ID_lop"))
-        Catch ex As Exception
-
-        End Try
-
     End Sub
 
     Private Sub Ten_lop_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Ten_lop.BeforePrint
