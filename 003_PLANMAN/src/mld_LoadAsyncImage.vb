@@ -23,15 +23,15 @@ Module mld_LoadAsyncImage
         If dtb Is Nothing Then Exit Sub
         ReDim imageArr(dtb.Rows.Count - 1)
         ' A cancelled source stays cancelled, so the new load needs a fresh one.
-        cancelTaskSourceGridView = New CancellationTokenSource
-        Task.Factory.StartNew(Sub() AsyncLoadImage(cancelTaskSourceGridView), cancelTaskSourceGridView)
+        Dim cts As New CancellationTokenSource
+        cancelTaskSourceGridView = cts
+        Dim arr() As Image = imageArr
+        Task.Factory.StartNew(Sub() AsyncLoadImage(cts, dtb, arr), cts.Token)
     End Sub
 
-    Private Sub AsyncLoadImage(cancelSource As CancellationTokenSource)
-        Dim dtb As DataTable = TryCast(myView.GridControl.DataSource, DataTable)
-        ' Holds the array this pass started with, so a later data source change, which replaces
-        ' imageArr, doesn't redirect these writes.
-        Dim imgArr() As Image = imageArr
+    Private Sub AsyncLoadImage(cancelSource As CancellationTokenSource, dtb As DataTable, imgArr() As Image)
+        ' Uses the table and array this pass was started with, so a later data source change,
+        ' which replaces imageArr, doesn't redirect these writes.
         For i As Integer = 0 To dtb.Rows.Count - 1
             If Not cancelSource.Token.IsCancellationRequested Then
                 Dim strImageSource As String = dtb.Rows(i).Item("Display Image")
