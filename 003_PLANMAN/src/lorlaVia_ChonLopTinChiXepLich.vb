@@ -92,8 +92,8 @@ WHERE b.Ky_dang_ky = " & mKy_dang_ky & " AND a.Huy_lop = 0 AND EXISTS (SELECT * 
                 dt = GetChonGirdView(grvDanhSachChon)
 
                 DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(lorlaVia_Main, GetType(waitForm), False, False, False)
-                ' Each row is written on its own. An exception ends the loop silently, and the
-                ' rows already inserted stay in place without a grid reload.
+                ' Each row is written on its own. An exception ends the loop with its message, and
+                ' the rows already inserted stay in place without a grid reload.
                 For i = 0 To dt.Rows.Count - 1
                     DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription("Xử lý: " & i + 1 & " / " & dt.Rows.Count)
                     Dim dr As DataRow
@@ -111,6 +111,7 @@ WHERE b.Ky_dang_ky = " & mKy_dang_ky & " AND a.Huy_lop = 0 AND EXISTS (SELECT * 
                 ' Reloading both grids moves the added sections across and clears every tick.
                 LoadDaChon()
             Catch ex As Exception
+                Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End Try
         Finally
             ' This also runs when the handler exits early or throws.
