@@ -193,6 +193,44 @@ Public Class StaffRoomTests
         End Try
     End Sub
 
+    ' Two lecturers of the department, one class each: each lecturer's list of classes is numbered from 1.
+    <Fact>
+    Public Sub ThongKeGioGiang_NumbersEachLecturersClassesFromOne()
+        Const namHoc As String = "2087-2088"
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn số thứ tự')")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'GS-CB1', N'GS-CB1', N'Giảng viên một', " & idBm & ", 1), (N'GS-CB2', N'GS-CB2', N'Giảng viên hai', " & idBm & ", 1)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'GS-M1', N'Môn số thứ tự')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & namHoc & "', 1)")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, He_so, Ly_thuyet, Thuc_hanh) VALUES (" & ky & ", " & idMon & ", 1, 30, 0)")
+        Dim lops = {NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'GS-M1-01', 0)"),
+                    NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'GS-M1-02', 0)")}
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, ID_cb, So_tiet, Tu_tuan, Den_tuan, Thu) VALUES (" & lops(0) & ", N'GS-CB1', 3, 1, 10, 2), (" & lops(1) & ", N'GS-CB2', 3, 1, 10, 3)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New frmThongKeGioGiang(), answer = PlanTests.OnModal(seen)
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbID_bm.SelectedValue = idBm
+                frm.cmdThongKe_GioGiang.PerformClick()
+                Dim texts = PlanTests.PreviewTexts()
+                Assert.Equal({"1", "1"}, {"GS-M1-01", "GS-M1-02"}.Select(Function(l) texts(texts.IndexOf(l) - 2)))
+            End Using
+            Assert.Empty(seen)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (" & lops(0) & ", " & lops(1) & ")")
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb IN (N'GS-CB1', N'GS-CB2')")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
     ' The teaching coefficients of a year by class size: added, edited and deleted on their screen.
     <Fact>
     Public Sub HeSo_GiangDay_AddsEditsAndDeletesACoefficient()
