@@ -219,6 +219,21 @@ Public Class KeHoachYearPlanTests
         End Try
     End Sub
 
+    ' "Thiết lập tổng tiết" with a lesson type stored twice: Cập nhật updates both rows and adds none.
+    <Fact>
+    Public Sub TongTiet_SavingATypeStoredTwice_AddsNoFurtherRow()
+        Connect.Execute("INSERT INTO Plan_KeHoachMonLuaChonTongTiet (Loai_tiet, Ten_loai_tiet, He_so) VALUES (N'Tu_hoc', N'Tự học', 1), (N'Tu_hoc', N'Tự học', 1)")
+        Try
+            Using d As New Plan_KeHoachMonLuaChonTongTiet(), answer As New Dialogs()
+                d.Show()
+                d.btnCapNhat.PerformClick()
+            End Using
+            Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM Plan_KeHoachMonLuaChonTongTiet WHERE Loai_tiet = N'Tu_hoc'")))
+        Finally
+            Connect.Execute("DELETE FROM Plan_KeHoachMonLuaChonTongTiet WHERE Loai_tiet = N'Tu_hoc'")
+        End Try
+    End Sub
+
     ' "Thiết lập các trường thông tin sử dụng": the screen lists its columns for the user; a caption changed and a column
     ' switched off there and saved are applied to the plan grid.
     <Fact>
