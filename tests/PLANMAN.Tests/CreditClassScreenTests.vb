@@ -118,6 +118,32 @@ Public Class CreditClassScreenTests
         End Try
     End Sub
 
+    ' The class toolbar of the scope by class (ESSToolBar_Full, dialog lorlaVia_PhanPhamViDangKyLop): a level and then a
+    ' faculty picked narrow its class list to that faculty's classes.
+    <Fact>
+    Public Sub ClassToolbar_PickingAFaculty_ListsOnlyItsClasses()
+        Dim he = Id("INSERT INTO dmHe (Ten_he) VALUES (N'TB-Hệ')")
+        Dim khoa = {Id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'TB-Khoa 1')"), Id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'TB-Khoa 2')")}
+        Dim lops = khoa.Select(Function(kh, i) Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Ra_truong) VALUES (N'TB-Lớp" & i & "', " & he & ", " & kh & ", 2031, 0)")).ToArray()
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'TB-SV0', " & lops(0) & ", 0), (N'TB-SV1', " & lops(1) & ", 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using f As New Form(), tb As New ESSToolBar_Full()
+                f.Controls.Add(tb)
+                f.Show()
+                tb.cmbID_he.ComboBox.SelectedValue = he
+                tb.cmbID_khoa.ComboBox.SelectedValue = khoa(1)
+                Assert.Equal({"TB-Lớp1"}, tb.dvLop.Cast(Of DataRowView)().Select(Function(r) CStr(r("Ten_lop"))))
+                Assert.Equal(khoa(1), tb.ID_khoa)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop IN (" & lops(0) & ", " & lops(1) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & lops(0) & ", " & lops(1) & ")")
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa IN (" & khoa(0) & ", " & khoa(1) & ")")
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & he)
+        End Try
+    End Sub
+
     Private Const GV As String = "E0000000-0000-0000-0000-0000000000E1"
 
     Private Shared Function Id(sql As String) As Integer
