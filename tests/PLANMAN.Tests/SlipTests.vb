@@ -262,6 +262,33 @@ Public Class SlipTests
         End Try
     End Sub
 
+    ' The automatic scheduling of a run (ThongKes, menu 230's "Xếp tự động" and its sample weeks): a credit class held in the
+    ' afternoon (Ca_hoc 1) gets its unplaced session on the first afternoon period.
+    <Fact>
+    Public Sub XepTkbTheoDotXep_XepTuDong_PlacesAnAfternoonClassInTheAfternoon()
+        Dim ky = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'2033-2034', 1)")
+        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'CA-M', N'Môn buổi chiều')")
+        Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, ID_co_so_dao_tao) VALUES (" & ky & ", " & mon & ", 3, 0)")
+        Dim lop = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, Ca_hoc, ID_lops) VALUES (" & montc & ", N'CA-L1', 1, 0, 1, N'CA-LOP')")
+        Dim run = Id("INSERT INTO ML_XepTKB_Lan (Ky_dang_ky, TT, Mo_ta) VALUES (" & ky & ", 1, N'Đợt buổi chiều')")
+        Connect.Execute("INSERT INTO dmGioHoc (Ca, Tiet) VALUES (0, 0), (0, 1), (0, 2), (1, 3), (1, 4), (1, 5)")
+        Connect.Execute("INSERT INTO ML_XepTKB_SuKien (ID_xep_tkb, ID_lop_tc, ID_su_kien, ID_phong, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan, isDa_xep_lich, isDa_xep_gv, isDa_xep_phong) VALUES (" & run & ", " & lop & ", 990301, 0, -1, -1, 3, '2033-09-05', '2033-09-11', 1, 1, 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim tk As New ThongKes(run)
+            Dim tiet = Function(t As DataTable) CInt(t.Rows.Cast(Of DataRow)().Single(Function(r) CInt(r("ID_su_kien")) = 990301)("Tiet"))
+            Assert.Equal({3, 3}, {tiet(tk.XepTuDongTkb(run)), tiet(tk.XepTuDongTuanMauTkb(run, 1, 1))})
+        Finally
+            Connect.Execute("DELETE FROM ML_XepTKB_SuKien WHERE ID_xep_tkb = " & run)
+            Connect.Execute("DELETE FROM dmGioHoc WHERE Tiet BETWEEN 0 AND 5 AND Ca IN (0, 1) AND Gio_bat_dau IS NULL")
+            Connect.Execute("DELETE FROM ML_XepTKB_Lan WHERE ID_xep_tkb = " & run)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lop)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & montc)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
+
     ' The scheduling screen of a period's runs (menu 230, tab "Xếp lịch") at school BELTAREX: "Xếp tự động qua API" asks
     ' the scheduling service (setting SchedulingPeriodApi) to schedule the chosen period; the new run, the user's, holds
     ' the period's sessions placed: class L1's two on Monday morning and afternoon, L2's (in L1's room) on Monday afternoon.
