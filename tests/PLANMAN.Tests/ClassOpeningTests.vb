@@ -326,6 +326,56 @@ Public Class ClassOpeningTests
             Connect.Execute("DELETE FROM dmTrangThaiHoc WHERE ID_tt = 9073" & If(tt, " OR ID_tt = 0", ""))
         End Try
     End Sub
+    ' The checked run registers a student of the scope who is in a class of another subject (only the same subject counts).
+    <Fact>
+    Public Sub DangKyTuDongCoKiemDuyet_RegistersAStudentTakingAnotherSubject()
+        Dim d = Make()
+        Students(d, False)
+        Dim tt = Studying()
+        Dim mon = CInt(Connect.ExecuteScalar("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-KHAC', N'Môn khác') SELECT @@IDENTITY"))
+        Dim mtc = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & d(1)(0) & ", " & mon & ", N'TKB-KHAC') SELECT @@IDENTITY"))
+        Dim ltc = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc & ", N'TKB-KHAC.1', 1, 0, 0, 0) SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'" & Sv1 & "', " & ltc & ", 1, 0, 0, 0)")
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d)
+                frm.btnDangKyTuDongChoSinhVienCoKiemDuyet.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: OK Hoàn thành!!"}, seen)
+            Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE Duyet = 1 AND ID_lop_tc = " & d(1)(3))))
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            If tt Then Connect.Execute("DELETE FROM dmTrangThaiHoc WHERE ID_tt = 0")
+        End Try
+    End Sub
+
+    ' Quét tính chất môn học marks a student whose best past grade of the subject is F as retaking it (1); a past grade
+    ' row with no letter yet leaves the student a first-time learner (0).
+    <Fact>
+    Public Sub QuetTinhChatMonHoc_MarksRetakesFromThePastLetterGrades()
+        Dim d = Make()
+        Students(d)
+        Connect.Execute("UPDATE STU_DanhSachLopTinChi SET Hoc_lai = 0, Tinh_chat_mon = 0 WHERE ID_lop_tc = " & d(1)(3))
+        Connect.Execute("UPDATE STU_Lop SET ID_dt = " & d(2)(0) & " WHERE ID_lop = " & d(0)(4))
+        Connect.Execute("UPDATE PLAN_ChuongTrinhDaoTaoChiTiet SET Nhom_tu_chon = 0 WHERE ID_dt = " & d(2)(0))
+        For Each s In {(Sv1, ""), (Sv2, "F")}
+            Dim diem = CInt(Connect.ExecuteScalar("INSERT INTO MARK_Diem_TC (ID_sv, ID_mon) VALUES (N'" & s.Item1 & "', " & d(1)(1) & ") SELECT @@IDENTITY"))
+            Connect.Execute("INSERT INTO MARK_DiemThi_TC (ID_diem, Hoc_ky_thi, Nam_hoc_thi, TBCMH, Diem_chu) VALUES (" & diem & ", 1, N'2030-2031', 3, N'" & s.Item2 & "')")
+        Next
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(seen, f)), frm = Open(d)
+                frm.btnQuetTinhChatMonHoc.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: OK Hoàn thành"}, seen)
+            Assert.Equal({"SV-G1:0", "SV-G2:1"}, Connect.SelectTable("SELECT h.Ma_sv, x.Hoc_lai FROM STU_DanhSachLopTinChi x JOIN STU_HoSoSinhVien h ON h.ID_sv = x.ID_sv WHERE x.ID_lop_tc = " & d(1)(3) & " ORDER BY 1").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+        Finally
+            Connect.Execute("DELETE FROM MARK_DiemThi_TC WHERE ID_diem IN (SELECT ID_diem FROM MARK_Diem_TC WHERE ID_mon = " & d(1)(1) & ")")
+            Connect.Execute("DELETE FROM MARK_Diem_TC WHERE ID_mon = " & d(1)(1))
+            Drop(d)
+        End Try
+    End Sub
     ' Quét cập nhật giáo viên / phòng theo lịch give the ticked class its first placed session's lecturer and room; Cập
     ' nhật giáo viên cho sự kiện gives its sessions the lecturer set on the class row; Chuẩn hóa phạm vi makes the
     ' subject's registration scope that of most of its registered students.
