@@ -424,4 +424,21 @@ Public Class ClassOpeningReportTests
             Drop(d)
         End Try
     End Sub
+
+    ' The internship student list prints the students of a class that also has a session without a room.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_InternshipStudentListPrintsAClassWithASessionWithoutRoom()
+        Dim d = Make()
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET Loai_lop = 2 WHERE ID_lop_tc = " & d(1)(3))
+        Try
+            Using answer As New TimetableGridTests.Modals(), frm = Open(d)
+                Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay) VALUES (" & d(1)(3) & ", 2, 0, 3, 1, 1, '2031-09-05', '2031-09-05')")
+                frm.btnDanhSachSinhVienThucTap.PerformClick()
+                Assert.Empty(answer.Seen)
+                Assert.Contains("Nguyễn Văn Thử", Printed())
+            End Using
+        Finally
+            Drop(d)
+        End Try
+    End Sub
 End Class
