@@ -340,9 +340,11 @@ Public Class frmPhongHocDanhSach
                     col.Visible = CBool(foundRows(0)("isActive"))
                 End If
                 ' Columns listed as not editable, and any FieldName containing "T.", are made
-                ' read-only.
+                ' read-only; a column whose settings row marks it editable again is unlocked.
                 If mliColNotEdit.Contains(col.FieldName.ToString) Or col.FieldName.Contains("T.") Then
                     col.OptionsColumn.AllowEdit = False
+                ElseIf foundRows.Length > 0 Then
+                    col.OptionsColumn.AllowEdit = True
                 End If
             Next
         Catch ex As Exception
