@@ -492,6 +492,55 @@ Public Class DirectoryScreenTests
                             "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
         End Try
     End Sub
+    ' A subject whose every section clashes with the student's timetable is logged, and the subjects after it are still registered.
+    <Fact>
+    Public Sub DangKyTuDong_GoesOnToTheNextSubjectAfterOneWithNoFreeSection()
+        Const namHoc As String = "2095-2096"
+        Dim he = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'TK-Hệ')")
+        Dim khoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'TK-Khoa')")
+        Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'TK-CN')")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, Khoa_hoc, Ra_truong) VALUES (N'TK-Lớp', " & he & ", " & khoa & ", " & cn & ", 2095, 0)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '2095-09-01', '2095-12-31')")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990155, N'TK-A', N'A môn trùng'), (990156, N'TK-B', N'B môn trống'), (990157, N'TK-C', N'C môn đã học')" & vbCrLf &
+                        "INSERT INTO PLAN_KeHoachMon (ID_lop, Hoc_ky, Nam_hoc, ID_mon) VALUES (" & lop & ", 1, N'" & namHoc & "', 990155)" & vbCrLf &
+                        "INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'TK-SV1', N'TK1', N'Sinh viên trùng lịch')" & vbCrLf &
+                        "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'TK-SV1', " & lop & ", 0)")
+        ' Sections A1 and A2 (class's) and C1 (another class's, the student's) meet on Monday, periods 1-3; B1 has no session.
+        Dim montc = {990155, 990156, 990157}.Select(Function(m) NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi) VALUES (" & ky & ", " & m & ", 3)")).ToArray()
+        Dim ltc = {({0, 1}), ({0, 2}), ({1, 1}), ({2, 1})}.Select(Function(x) NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, ID_lops) VALUES (" & montc(x(0)) & ", N'TK-L" & x(0) & x(1) & "', " & x(1) & ", 0, N'" & If(x(0) = 2, "0", CStr(lop)) & "')")).ToArray()
+        For Each l In {ltc(0), ltc(1), ltc(3)}
+            Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & l & ", 2, 1, 3, '2095-09-01', '2095-12-31')")
+        Next
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Duyet) VALUES (N'TK-SV1', " & ltc(3) & ", 0, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DangKyLopHocPhanTinChiChoNhieu()
+                frm.Show()
+                frm.EssToolBarTC1.cmbNam_hoc.SelectedItem = namHoc
+                Steps(Sub() frm.btnDangKyTuDong.PerformClick(), "",
+                    Sub(d As frmDangKyTuDong)
+                        d.grvDanhSachLop.SetRowCellValue(RowOf(d.grvDanhSachLop, "ID_lop", lop), "Chon", True)
+                        d.btnExcel.PerformClick()
+                        Dim until = Date.Now.AddSeconds(30)
+                        While d.grcLyDo.DataSource Is Nothing AndAlso Date.Now < until
+                            Application.DoEvents()
+                        End While
+                    End Sub)
+            End Using
+            Assert.Equal({ltc(2), ltc(3)}, Connect.SelectTable("SELECT ID_lop_tc FROM STU_DanhSachLopTinChi WHERE Huy_dang_ky = 0 AND ID_sv = N'TK-SV1' ORDER BY ID_lop_tc").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        Finally
+            For i As Integer = 0 To 20
+                IO.File.Delete(IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls"))
+            Next
+            Dim ltcs = String.Join(",", ltc)
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc IN (" & ltcs & ")" & vbCrLf & "DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (" & ltcs & ")" & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc IN (" & ltcs & ")" & vbCrLf & "DELETE FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & ky & vbCrLf &
+                            "DELETE FROM STU_DanhSach WHERE ID_lop = " & lop & vbCrLf & "DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'TK-SV1'" & vbCrLf &
+                            "DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & lop & vbCrLf & "DELETE FROM dmMonHoc WHERE ID_mon IN (990155, 990156, 990157)" & vbCrLf &
+                            "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky & vbCrLf & "DELETE FROM STU_Lop WHERE ID_lop = " & lop & vbCrLf &
+                            "DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn & vbCrLf & "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
+        End Try
+    End Sub
     <Fact>
     Public Sub DanhSachDotDangKy_ListsTheYearPlansAndTheWeeksOfTheFocusedOne()
         Const namHoc As String = "2093-2094"
