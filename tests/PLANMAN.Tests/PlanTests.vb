@@ -304,6 +304,31 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' The copy dialog refuses a target list that holds the source class beside another class.
+    <Fact>
+    Public Sub KeHoachMonChiTietCopy_RefusesTheSourceClassAmongTheTargets()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ sao chép chính nó')")
+        Dim lops = {"SN-A", "SN-B"}.Select(Function(t) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'" & t & "', " & idHe & ", 37, 0)")).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = OnModal(seen, Sub(d)
+                                             If TypeOf d Is frmKeHoachMonChiTietCopy Then
+                                                 CType(d, frmKeHoachMonChiTietCopy).cmbLopList.SetEditValue(lops(0) & ", " & lops(1))
+                                                 CType(d, frmKeHoachMonChiTietCopy).cmdCopy.PerformClick()
+                                             End If
+                                         End Sub),
+                  frm As New frmKeHoachMonChiTietCopy()
+                frm.ShowDialog(idHe, 37, 0, lops(0))
+                Assert.False(frm.Copy)
+            End Using
+            Assert.Contains(seen, Function(t) t.Contains("Bạn phải chọn 2 lớp khác nhau để sao chép !"))
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop IN (" & String.Join(",", lops) & ")")
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
     ' Splitting the focused class's subject plan into more sections: each new section copies the plan and its weeks.
     <Fact>
     Public Sub KeHoachMonChiTiet_SplitsAClassesSubjectPlanIntoSections()
