@@ -10,6 +10,33 @@ Public Class CurriculumTests
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
+    ' frmChonMonTrongChuongTrinhDaoTao offers the programme's subjects of the other terms: year 2094-2095's first term is
+    ' the third of a programme begun in 2093, so its third-term subject is left out.
+    <Fact>
+    Public Sub ChonMonTrongChuongTrinhDaoTao_LeavesOutTheSubjectsOfTheChosenTerm()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ chọn môn CT')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, Nien_khoa_ctdt) VALUES (" & idHe & ", 0, 93, 0, N'2093-2097')")
+        Dim mons = {"CM-K3", "CM-K4"}.Select(Function(k) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & k & "', N'Môn " & k & "')")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu) VALUES (" & idDt & ", " & mons(0) & ", 3), (" & idDt & ", " & mons(1) & ", 4)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim listed As String() = Nothing
+            Using answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                     Dim t = CType(CType(d, frmChonMonTrongChuongTrinhDaoTao).grcMonHoc.DataSource, DataTable)
+                                                                     listed = t.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Ky_hieu"))).ToArray()
+                                                                 End Sub),
+                  frm As New frmChonMonTrongChuongTrinhDaoTao()
+                frm.ShowDialog(idHe, 0, 0, 0, 1, "2094-2095", 0)
+            End Using
+            Assert.Equal({"CM-K4"}, listed)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ChoosingAClass_ListsItsSubjects_MarkingThoseWithAnOpenCreditClass()
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ CT')")
