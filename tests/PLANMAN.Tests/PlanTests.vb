@@ -1071,6 +1071,41 @@ Public Class PlanTests
         End Try
     End Sub
 
+    ' The notice printed for the department chosen in the filter lists only its plans, also after the term is chosen again.
+    <Fact>
+    Public Sub GiayBaoGiangDay_PrintsOnlyTheChosenDepartmentsPlans()
+        Const namHoc As String = "2085-2086"
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, So_sv, Ra_truong) VALUES (N'GD-LOP1', 85, 30, 0)")
+        Dim bms = {"GD-BM1", "GD-BM2"}.Select(Function(b) NewId("INSERT INTO dmBoMon (Bo_mon, Ma_bo_mon) VALUES (N'" & b & "', N'" & b & "')")).ToArray()
+        Dim mons = {0, 1}.Select(Function(i) NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'GD-M" & i & "', N'Môn bộ môn " & i & "', " & bms(i) & ")")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'GD-CB1', N'GD-CB1', N'Giảng viên bộ môn', 1)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, ID_cb) VALUES (" & idLop & ", " & mons(0) & ", 1, N'" & namHoc & "', 30, N'GD-CB1'), (" & idLop & ", " & mons(1) & ", 1, N'" & namHoc & "', 30, N'GD-CB1')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As New List(Of String)
+            Using frm As New frmGiayBaoGiangDay(),
+                  answer = OnModal(seen, Sub(d) If TypeOf d Is DevExpress.XtraReports.UI.ReportPreviewForm Then texts.AddRange(PreviewTexts(d)))
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 1
+                frm.cmbID_bm.SelectedValue = bms(0)
+                frm.cmbHoc_ky.SelectedIndex = 0
+                Assert.Equal(1, CType(frm.fg.DataSource, DataView).Count)
+                frm.cmdPrint.PerformClick()
+            End Using
+            Assert.Contains("Môn bộ môn 0", texts)
+            Assert.DoesNotContain("Môn bộ môn 1", texts)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'GD-CB1'")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(",", mons) & ")")
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm IN (" & String.Join(",", bms) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
     ' The year's teaching plan printed from the subject-plan screen for the chosen classes: their curriculum subjects of
     ' the year with periods and lecturer.
     <Fact>
