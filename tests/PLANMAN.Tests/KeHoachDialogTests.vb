@@ -107,6 +107,44 @@ Public Class KeHoachDialogTests
         End Try
     End Sub
 
+    ' 103: a digit typed over the weeks of a group row and of a subject of that group places the subject's periods (the
+    ' group row has no plan of its own).
+    <Fact>
+    Public Sub KeHoachMonChuyenNganh_DigitOverAGroupRowAndItsSubject_PlacesTheSubjectsPeriods()
+        Dim nam = Date.Today.Year + 5
+        Dim namHoc = nam & "-" & (nam + 1)
+        Dim plan = PlanTests.NewTermPlan(namHoc)
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN dòng nhóm')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'NDN-M1', N'Môn dòng nhóm')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_chuyen_nganh, Khoa_hoc, Ra_truong) VALUES (N'NDN-LOP1', " & idCn & ", 30, 0)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 8, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmKeHoachMonChuyenNganh(), answer As New Dialogs("OK")
+                frm.Show()
+                frm.cmbNamHoc.SelectedValue = nam
+                frm.cmbHocKy.SelectedValue = 1
+                frm.btnLoad.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.DataRowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_mon")) = "Môn dòng nhóm")
+                view.ClearSelection()
+                For Each r In {view.GetParentRowHandle(h), h}
+                    view.SelectCell(r, view.Columns("T_" & plan(1)))
+                    view.SelectCell(r, view.Columns("T_" & plan(2)))
+                Next
+                KeyPress(frm.grcDanhSach.Controls.OfType(Of DataGridView)().First(), "4"c)
+                Assert.Equal({"4", "4"}, {"T_" & plan(1), "T_" & plan(2)}.Select(Function(c) Convert.ToString(view.GetRowCellValue(h, c))))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' Term timetable export (menu 207): the system filter keeps its classes' subjects, the department filter its subjects,
     ' and Delete over a subject's selected weeks (confirmed) removes its periods there.
     <Fact>
