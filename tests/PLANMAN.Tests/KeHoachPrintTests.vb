@@ -394,6 +394,54 @@ Public Class KeHoachPrintTests
         End Try
     End Sub
 
+    ' The year plan's import of a class whose name holds an apostrophe replaces its weeks by the file's symbols.
+    <Fact>
+    Public Sub LapKeHoachNam_ImportsTheWeeksOfAClassNamedWithAnApostrophe()
+        Const namHoc As String = "2054-2055"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewYearPlanClass(namHoc, plan)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'KN''LOP2', 53, 0)")
+        Connect.Execute("INSERT INTO PLAN_KeHoachLop (ID_lop, ID_kh_tuan, ID_ky_hieu) VALUES (" & idLop & ", " & plan(2) & ", " & ids(1) & ")")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "KNA-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using pkg As New OfficeOpenXml.ExcelPackage()
+            Dim ws = pkg.Workbook.Worksheets.Add("Kế hoạch")
+            Dim cells = {"Ten_lop", "T." & plan(1), "KN'LOP2", "Ψ"}
+            For i = 0 To cells.Length - 1
+                ws.Cells(i \ 2 + 1, i Mod 2 + 1).Value = cells(i)
+            Next
+            pkg.SaveAs(New IO.FileInfo(file))
+        End Using
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = OpenYearPlan(plan, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmImport Then
+                                                           Dim f = CType(d, frmImport)
+                                                           f.btnImport.PerformClick()
+                                                           f.cmbChonFile.SelectedIndex = 0
+                                                           f.btnDong_bo.PerformClick()
+                                                       ElseIf d.Controls.OfType(Of TextBox)().Any() Then
+                                                           d.Controls.OfType(Of TextBox)().First().Text = namHoc
+                                                           d.AcceptButton.PerformClick()
+                                                       ElseIf d.Text = "Xác nhận" Then
+                                                           d.AcceptButton.PerformClick()
+                                                       Else
+                                                           SaveAs(d, file, "Open")
+                                                       End If
+                                                   End Sub)
+                frm.btnImport.PerformClick()
+            End Using
+            Assert.Equal("Thông báo: Thành công", seen.Last())
+            Assert.Equal({plan(1)}, Connect.SelectTable("SELECT ID_kh_tuan FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_KeHoachLop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            DeleteYearPlanClass(ids, namHoc)
+        End Try
+    End Sub
+
     ' The term's plans read from an Excel file: each class and subject of the file gets its plan anew from the class's
     ' curriculum, with the file's lecturer, class counts and weekly periods.
     <Fact>
