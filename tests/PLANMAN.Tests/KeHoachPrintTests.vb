@@ -394,6 +394,38 @@ Public Class KeHoachPrintTests
         End Try
     End Sub
 
+    ' A plan created (Tạo mới) while another is open: "In kế hoạch theo lớp" still prints the open plan's weeks.
+    <Fact>
+    Public Sub LapKeHoachNam_AfterCreatingAnotherPlan_PrintsTheOpenPlanByClass()
+        Const namHoc As String = "2056-2057", newNamHoc As String = "2060-2061"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewYearPlanClass(namHoc, plan)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As List(Of String)
+            Using frm = OpenYearPlan(plan, seen)
+                Using answer = PlanTests.OnModal(seen, Sub(d)
+                                                           If Not TypeOf d Is frmLapKeHoachNamCreate Then Return
+                                                           d.Controls.OfType(Of TextBox)().Single().Text = newNamHoc
+                                                           d.Controls.OfType(Of DateTimePicker)().Single().Value = New Date(2060, 9, 6)
+                                                           Dim nums = d.Controls.OfType(Of NumericUpDown)().ToList()
+                                                           nums(0).Value = 2
+                                                           nums(1).Value = 1
+                                                           d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Tạo").PerformClick()
+                                                       End Sub)
+                    frm.btnTaoMoi.PerformClick()
+                End Using
+                frm.btnInKeHoachTheoLop.PerformClick()
+                texts = PlanTests.PreviewTexts()
+            End Using
+            Assert.Contains("9/2056", texts)
+            Assert.DoesNotContain("9/2060", texts)
+        Finally
+            PlanTests.DeleteTermPlan(newNamHoc)
+            DeleteYearPlanClass(ids, namHoc)
+        End Try
+    End Sub
+
     ' The year plan's import of a class whose name holds an apostrophe replaces its weeks by the file's symbols.
     <Fact>
     Public Sub LapKeHoachNam_ImportsTheWeeksOfAClassNamedWithAnApostrophe()
