@@ -480,4 +480,44 @@ Public Class KeHoachCreditClassTests
             DeletePlan(namHoc, p)
         End Try
     End Sub
+
+    ' A last plan week with other periods than the weeks before it gets a session of its own.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_GivesALastWeekOfOtherPeriodsASessionOfItsOwn()
+        Const namHoc As String = "2190-2191"
+        Dim p = NewPlan(namHoc, "TC16")
+        Connect.Execute("UPDATE PLAN_KehoachMonChiTiet SET So_tiet = 2 WHERE ID_kh_mon = " & p(3) & " AND ID_kh_tuan = " & p(5))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
+                frm.barTaoLopTcToanBo.PerformClick()
+            End Using
+            Dim tc = CInt(Connect.ExecuteScalar("SELECT l.ID_lop_tc FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & p(0)))
+            Assert.Equal({"3|1|1||", "2|2|2||"}, Sessions(tc))
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
+    ' A subject the period already holds keeps its one record: the focused plan's credit class is made under it.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_MakesTheFocusedPlansCreditClassUnderTheSubjectThePeriodHolds()
+        Const namHoc As String = "2184-2185"
+        Dim p = NewPlan(namHoc, "TC13")
+        Dim idMonTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, ID_co_so_dao_tao) VALUES (" & p(2) & ", " & p(0) & ", " & p(7) & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
+                frm.grvDanhSach.FocusedColumn = frm.grvDanhSach.Columns("Ten_mon")
+                frm.grvDanhSach.FocusedRowHandle = 0
+                frm.btnTaoLopTinChi.PerformClick()
+            End Using
+            Assert.Equal({"TC13-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
+            Assert.Equal(idMonTc, CInt(Connect.ExecuteScalar("SELECT MAX(ID_mon_tc) FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & p(0))))
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
 End Class
