@@ -523,6 +523,55 @@ Public Class KeHoachPrintTests
         End Try
     End Sub
 
+    ' Rows of one class and subject with the same lecturer but other class counts each become a plan of their own with
+    ' only their own weekly periods.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_ImportsRowsOfOtherClassCountsAsPlansOfTheirOwn()
+        Const namHoc As String = "2033-2034"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewPlannedClass(namHoc, plan)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "KHG-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using pkg As New OfficeOpenXml.ExcelPackage()
+            Dim ws = pkg.Workbook.Worksheets.Add("Kế hoạch")
+            Dim cells = {"Ten_lop", "Ky_hieu", "Ma_cb", "So_top", "So_lop_LT", "Ten_lop_ghep", "T." & plan(1), "T." & plan(2),
+                         "KI-LOP1", "KI-M1", "KI-CB1", "2", "1", "", "3", "",
+                         "KI-LOP1", "KI-M1", "KI-CB1", "1", "1", "", "", "4"}
+            For i = 0 To cells.Length - 1
+                ws.Cells(i \ 8 + 1, i Mod 8 + 1).Value = cells(i)
+            Next
+            pkg.SaveAs(New IO.FileInfo(file))
+        End Using
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), answers As New Queue(Of String)({"1", namHoc})
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmImport Then
+                                                           Dim f = CType(d, frmImport)
+                                                           f.btnImport.PerformClick()
+                                                           f.cmbChonFile.SelectedIndex = 0
+                                                           f.btnDong_bo.PerformClick()
+                                                       ElseIf d.Controls.OfType(Of TextBox)().Any() Then
+                                                           d.Controls.OfType(Of TextBox)().First().Text = answers.Dequeue()
+                                                           d.AcceptButton.PerformClick()
+                                                       ElseIf d.Text = "Xác nhận" Then
+                                                           d.AcceptButton.PerformClick()
+                                                       Else
+                                                           SaveAs(d, file, "Open")
+                                                       End If
+                                                   End Sub)
+                frm.barImportExcel.PerformClick()
+            End Using
+            Assert.Equal("Thông báo: Thành công", seen.Last())
+            Assert.Equal({"1:" & plan(2) & ":4", "2:" & plan(1) & ":3"}, Connect.SelectTable("SELECT km.So_top, d.ID_kh_tuan, d.So_tiet_ly_thuyet FROM PLAN_KeHoachMon km JOIN PLAN_KehoachMonChiTiet d ON d.ID_kh_mon = km.ID_kh_mon WHERE km.ID_lop = " & ids(5) & " ORDER BY km.So_top, d.ID_kh_tuan").Rows.Cast(Of DataRow).Select(Function(r) String.Join(":", r.ItemArray)))
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (SELECT ID_kh_mon FROM PLAN_KeHoachMon WHERE ID_lop = " & ids(5) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_lop = " & ids(5))
+            DeletePlannedClass(ids, namHoc)
+        End Try
+    End Sub
+
     ' The merged classes' template saved, filled in and read back: the row's class and the other classes named in its
     ' merged class form the merged class of the subject, the missing class's plan copied from the row's.
     <Fact>
