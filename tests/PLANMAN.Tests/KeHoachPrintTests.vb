@@ -122,6 +122,54 @@ Public Class KeHoachPrintTests
         End Try
     End Sub
 
+    ' On the VALLALIN screen, a second plan of the class's subject with other weekly periods and another lecturer is
+    ' printed in the department's progress by lecturer as a row of its own.
+    <Fact>
+    Public Sub KeHoachMonChiTietVALLALIN_PrintsASecondPlanOfOtherWeeklyPeriodsAsARowOfItsOwn()
+        Const namHoc As String = "2198-2199"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn TDV')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa TDV')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_khoa, Khoa_hoc, Ra_truong) VALUES (N'TDV-LOP1', " & idKhoa & ", 98, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'TDV-M1', N'Môn TDV', " & idBm & ")")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TDV-CB1', N'TDV-CB1', N'Giảng viên TDV một', 1), (N'TDV-CB2', N'TDV-CB2', N'Giảng viên TDV hai', 1)")
+        Dim khMons = {"TDV-CB1", "TDV-CB2"}.Select(Function(cb) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Tong_so_tiet, STT_mon, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 30, 1, N'" & cb & "')")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & khMons(0) & ", " & plan(2) & ", 7), (" & khMons(1) & ", " & plan(2) & ", 5)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan) VALUES (1, N'" & namHoc & "', 1, 1, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), t As List(Of String)
+            Using frm As New frmKeHoachMonChiTietListVALLALIN(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If TypeOf d Is frmKeHoachMonChiTietOpenVALLALIN Then
+                                                           CType(d, frmKeHoachMonChiTietOpenVALLALIN).luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                           CType(d, frmKeHoachMonChiTietOpenVALLALIN).cmdOpen.PerformClick()
+                                                       ElseIf TypeOf d Is lorlaVia_LuaChonBoMon Then
+                                                           Dim dv = CType(CType(d, lorlaVia_LuaChonBoMon).grvDanhSach.DataSource, DataView)
+                                                           dv.Cast(Of DataRowView).Single(Function(r) CInt(r("ID_bm")) = idBm)("Chon") = True
+                                                           CType(d, lorlaVia_LuaChonBoMon).btnLuu.PerformClick()
+                                                       End If
+                                                   End Sub)
+                frm.Show()
+                frm.cmdOpen.PerformClick()
+                frm.luDot.EditValue = ky
+                frm.btnKeHoachGiangDayTheoBoMonGroupCanBo.PerformClick()
+                t = PlanTests.PreviewTexts()
+            End Using
+            Assert.True({"Giảng viên TDV một", "7", "Giảng viên TDV hai", "5"}.All(Function(x) t.Contains(x)), String.Join("|", t))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", khMons) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", khMons) & ")")
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb IN (N'TDV-CB1', N'TDV-CB2')")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' A class of a level, faculty and specialisation, whose curriculum subject is planned in term 1 of namHoc with a
     ' lecturer and 5 periods in the term's second week (45 theory periods in the curriculum); returns the ids (He, Cn, Khoa, Dt, Mon, Lop, KhMon).
     Private Shared Function NewPlannedClass(namHoc As String, plan As Integer()) As Integer()
