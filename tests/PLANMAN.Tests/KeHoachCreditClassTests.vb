@@ -520,4 +520,23 @@ Public Class KeHoachCreditClassTests
             DeletePlan(namHoc, p)
         End Try
     End Sub
+
+    ' The job over every plan makes the credit class under the subject record the period already holds.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_CreatesEveryPlansCreditClassUnderTheSubjectThePeriodHolds()
+        Const namHoc As String = "2192-2193"
+        Dim p = NewPlan(namHoc, "TC17")
+        Dim idMonTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, ID_co_so_dao_tao) VALUES (" & p(2) & ", " & p(0) & ", " & p(7) & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
+                frm.barTaoLopTcToanBo.PerformClick()
+            End Using
+            Assert.Equal({"TC17-M_1|" & p(1) & "|1|2|3"}, Classes(p(0)))
+            Assert.Equal(idMonTc, CInt(Connect.ExecuteScalar("SELECT MAX(ID_mon_tc) FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & p(0))))
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
 End Class
