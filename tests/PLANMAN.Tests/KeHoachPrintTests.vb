@@ -170,6 +170,51 @@ Public Class KeHoachPrintTests
         End Try
     End Sub
 
+    ' Two plans of one subject and class with other weekly periods and lecturers: the progress prints show both.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_PrintsTheDepartmentsProgress_WithBothPlansOfOneSubjectAndClass()
+        Const namHoc As String = "2194-2195"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn hai kế hoạch')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa hai kế hoạch')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_khoa, Khoa_hoc, Ra_truong) VALUES (N'TD2-LOP1', " & idKhoa & ", 94, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'TD2-M1', N'Môn hai kế hoạch', " & idBm & ")")
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'TD2-CB1', N'TD2-CB1', N'Giảng viên một', 1), (N'TD2-CB2', N'TD2-CB2', N'Giảng viên hai', 1)")
+        Dim ids = {"TD2-CB1", "TD2-CB2"}.Select(Function(cb) NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Tong_so_tiet, STT_mon, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, 30, 1, N'" & cb & "')")).ToArray()
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & ids(0) & ", " & plan(2) & ", 7), (" & ids(1) & ", " & plan(1) & ", 4)")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan) VALUES (1, N'" & namHoc & "', 1, 1, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As New List(Of List(Of String))
+            Using frm = PlanTests.OpenTermPlan(namHoc, seen),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is lorlaVia_LuaChonBoMon Then Return
+                                                       Dim dv = CType(CType(d, lorlaVia_LuaChonBoMon).grvDanhSach.DataSource, DataView)
+                                                       dv.Cast(Of DataRowView).Single(Function(r) CInt(r("ID_bm")) = idBm)("Chon") = True
+                                                       CType(d, lorlaVia_LuaChonBoMon).btnLuu.PerformClick()
+                                                   End Sub)
+                frm.luDot.EditValue = ky
+                For Each bar In {frm.barKeHoachGiangDayBoMon, frm.barKeHoachGiangDayBoMonGroupCanBo}
+                    bar.PerformClick()
+                    texts.Add(PlanTests.PreviewTexts())
+                Next
+            End Using
+            For Each t In texts
+                Assert.True({"Giảng viên một", "7", "Giảng viên hai", "4"}.All(Function(x) t.Contains(x)), String.Join("|", t))
+            Next
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon IN (" & String.Join(",", ids) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon IN (" & String.Join(",", ids) & ")")
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb IN (N'TD2-CB1', N'TD2-CB2')")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' A class of a level, faculty and specialisation, whose curriculum subject is planned in term 1 of namHoc with a
     ' lecturer and 5 periods in the term's second week (45 theory periods in the curriculum); returns the ids (He, Cn, Khoa, Dt, Mon, Lop, KhMon).
     Private Shared Function NewPlannedClass(namHoc As String, plan As Integer()) As Integer()
