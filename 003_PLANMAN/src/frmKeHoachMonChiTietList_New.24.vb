@@ -196,11 +196,15 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         objMonTinChiCoSo.Thi_nghiem = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, id_Mon, "Thi_nghiem")), GetValueFromSource(ID_kh_mon, id_Mon, "Thi_nghiem"), 0)
                         objMonTinChiCoSo.Tich_hop = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, id_Mon, "Tich_hop")), GetValueFromSource(ID_kh_mon, id_Mon, "Tich_hop"), 0)
                         objMonTinChiCoSo.Kiem_tra = IIf(IsNumeric(GetValueFromSource(ID_kh_mon, id_Mon, "Kiem_tra")), GetValueFromSource(ID_kh_mon, id_Mon, "Kiem_tra"), 0)
-                        ' The returned ID is matched against ID_mon_tc on existing sections below.
-                        ' When the course already exists, it must equal the stored ID.
+                        ' The ID is matched against ID_mon_tc on existing sections below: the
+                        ' period's existing course row, else the returned ID of a new one.
+                        If drtmp.Length > 0 Then
+                            id_monTC = drtmp(0)("ID_mon_tc")
+                        Else
                         id_monTC = mon_tin_chi_bll.ThemMoi_ESSMonTinChi_CoSo(objMonTinChiCoSo)
 
                         Call ImportMonTinChi(objMonTinChiCoSo, dtMonTinChi)
+                        End If
 
                         ' LIKE without wildcards is an exact match. Only sections whose ID_lops is
                         ' this single class ID are counted; merged-class sections with comma lists
