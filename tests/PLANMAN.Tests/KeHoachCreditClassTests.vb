@@ -539,4 +539,24 @@ Public Class KeHoachCreditClassTests
             DeletePlan(namHoc, p)
         End Try
     End Sub
+
+    ' The focused plan's theory and practice credit classes take numbers of their own: a practice class counts the theory one.
+    <Fact>
+    Public Sub KeHoachMonChiTiet_NumbersTheFocusedPlansPracticeCreditClassAfterItsTheoryClass()
+        Const namHoc As String = "2196-2197"
+        Dim p = NewPlan(namHoc, "TC18")
+        Connect.Execute("UPDATE PLAN_KeHoachMon SET So_top = 1, Thuc_hanh = 15 WHERE ID_kh_mon = " & p(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm = Open(namHoc, p(0), seen), modals = Answer(seen)
+                frm.grvDanhSach.FocusedColumn = frm.grvDanhSach.Columns("Ten_mon")
+                frm.grvDanhSach.FocusedRowHandle = 0
+                frm.btnTaoLopTinChi.PerformClick()
+            End Using
+            Assert.Equal({"TC18-M_1", "TC18-M_2"}, Classes(p(0)).Select(Function(c) c.Split("|"c)(0)))
+        Finally
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
 End Class
