@@ -74,10 +74,10 @@ Partial Public Class frmMoLopVaPhanPhong
                                     Dim Den_tuan As Integer = drTHoi_khoa_bieu_lop(L).Item("Den_tuan")
 
                                     ' This matches other sections of the same student on the same
-                                    ' weekday whose period span covers this event's first period,
+                                    ' weekday whose period span overlaps this event's periods,
                                     ' and whose weeks overlap in one of the four listed ways.
                                     Dim drTrung_lich As DataRow() = dtThoi_khoa_bieu.Select(" ID_lop_tc IN (" & Cac_lop_tin_chi_dang_ky & ") AND ID_lop_tc <> " & dr_dang_ky.Item("ID_lop_tc") & " AND " &
-                                                                                            " Thu = " & Thu & " AND Tiet <= " & Tiet & " AND " & Tiet & " <= (Tiet + So_tiet -1) AND " &
+                                                                                            " Thu = " & Thu & " AND Tiet <= " & Tiet_den & " AND " & Tiet & " <= (Tiet + So_tiet -1) AND " &
                                                                                             " ( " &
                                                                                               " (Tu_tuan <= " & Tu_tuan & " And Den_tuan >= " & Tu_tuan & ") Or " &
                                                                                               " (Tu_tuan <= " & Den_tuan & " And Den_tuan >= " & Den_tuan & ") Or " &
@@ -95,13 +95,13 @@ Partial Public Class frmMoLopVaPhanPhong
                                         Dim Tong_so_tuan As Integer = 0
                                         Dim Tong_so_tiet_2 As Integer = 0
                                         ' Weeks counted for the clash. For example, this event
-                                        ' runs weeks 1–15 and the other starts in week 5, so the
+                                        ' runs weeks 1–15 and the other runs weeks 5–20, so the
                                         ' first branch gives 15 - 5 + 1 = 11. If no branch
                                         ' matches, the count stays 0 and the pair adds nothing.
                                         If (Tu_tuan_trung >= Tu_tuan And Tu_tuan_trung <= Den_tuan) Then
-                                            Tong_so_tuan = Den_tuan - Tu_tuan_trung + 1
+                                            Tong_so_tuan = Math.Min(Den_tuan, Den_tuan_trung) - Tu_tuan_trung + 1
                                         ElseIf (Tu_tuan <= Den_tuan_trung And Den_tuan_trung <= Den_tuan) Then
-                                            Tong_so_tuan = Den_tuan - Den_tuan_trung + 1
+                                            Tong_so_tuan = Den_tuan_trung - Tu_tuan + 1
                                         ElseIf (Tu_tuan_trung <= Tu_tuan And Den_tuan <= Den_tuan_trung) Then
                                             Tong_so_tuan = Den_tuan - Tu_tuan + 1
                                         ElseIf (Tu_tuan_trung >= Tu_tuan And Den_tuan >= Den_tuan_trung) Then
@@ -109,13 +109,13 @@ Partial Public Class frmMoLopVaPhanPhong
                                         End If
 
                                         ' Periods counted for the clash. For example, both start
-                                        ' at period 1 and this event runs 3 periods (Tiet_den 3),
+                                        ' at period 1 and both run 3 periods (Tiet_den 3),
                                         ' so the result is 3 - 1 + 1 = 3. If no branch matches, it
                                         ' stays 0.
                                         If Tiet_trung >= Tiet And Tiet_trung <= Tiet_den Then
-                                            Tong_so_tiet_2 = Tiet_den - Tiet_trung + 1
+                                            Tong_so_tiet_2 = Math.Min(Tiet_den, Tiet_den_trung) - Tiet_trung + 1
                                         ElseIf Tiet <= Tiet_den_trung And Tiet_den_trung <= Tiet_den Then
-                                            Tong_so_tiet_2 = Tiet_den - Tiet_den_trung + 1
+                                            Tong_so_tiet_2 = Tiet_den_trung - Tiet + 1
                                         ElseIf Tiet_trung <= Tiet And Tiet_den <= Tiet_den_trung Then
                                             Tong_so_tiet_2 = Tiet_den - Tiet + 1
                                         ElseIf Tiet_trung >= Tiet And Tiet_den >= Tiet_den_trung Then
