@@ -3,7 +3,7 @@ Public Class frmMonHoc
     ''' khai báo bien private
     ''' </summary>
     ''' <remarks></remarks>
-    Private mThoat As Boolean
+    Private mThoat As Boolean = True
     Private mID_he As Integer = 0
     Private LoaderCombobox As Boolean = False
 
@@ -67,13 +67,13 @@ Public Class frmMonHoc
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        ' Commits the cell still being edited into the bound row, so a value typed but not yet
+        ' left still reaches getValueFromUI.
+        grvDanhSach.CloseEditor()
         If CheckData() = True Then
             ' False tells the caller the data was accepted, and True means the user left without
             ' saving.
             Me.Thoat = False
-            ' Commits the cell still being edited into the bound row, so a value typed but not yet
-            ' left still reaches getValueFromUI.
-            grvDanhSach.CloseEditor()
             Me.Close()
         End If
     End Sub
@@ -200,7 +200,8 @@ Public Class frmMonHoc
             cmbID_hinh_thuc_thi.SelectedValue = objMonHoc.ID_hinh_thuc_thi
             cmbID_hinh_thuc_thi_khac.SelectedValue = objMonHoc.ID_hinh_thuc_thi_khac
             ' The designer sets no range, so the control accepts 0 to 100. A larger So_phut_thi
-            ' throws, and the checkboxes and grid below are left unset.
+            ' raises the maximum first so the value can be shown.
+            If objMonHoc.So_phut_thi > nrSo_phut_thi.Maximum Then nrSo_phut_thi.Maximum = objMonHoc.So_phut_thi
             nrSo_phut_thi.Value = objMonHoc.So_phut_thi
             chkisActive.Checked = objMonHoc.isActive
             chkTinhChatHocPhiRieng.Checked = objMonHoc.TinhChatHocPhiRieng
@@ -275,12 +276,32 @@ Public Class frmMonHoc
             End If
         End If
 
-        ' Only the code is trimmed, so a name made only of spaces counts as entered.
-        If txtTen_mon.Text = "" Then
+        ' The name is trimmed like the code, so a name made only of spaces counts as empty.
+        If txtTen_mon.Text.Trim = "" Then
             mdlCommon.SetErrPro(txtTen_mon, ErrorProvider1, "Bạn hãy nhập tên học phần !", ErrorIconAlignment.MiddleLeft)
             If objFoCus Is Nothing Then
                 objFoCus = txtTen_mon
             End If
+        End If
+
+        If Not IsNumeric(txtSo_tin_chi.Text) Then
+            mdlCommon.SetErrPro(txtSo_tin_chi, ErrorProvider1, "Bạn hãy nhập số tín chỉ !", ErrorIconAlignment.MiddleLeft)
+            If objFoCus Is Nothing Then
+                objFoCus = txtSo_tin_chi
+            End If
+        End If
+
+        Dim dtbGio As DataTable = DirectCast(grvDanhSach.DataSource, DataView).ToTable()
+        If dtbGio.Rows.Count > 0 Then
+            For Each col As DataColumn In dtbGio.Columns
+                If Not IsNumeric(dtbGio.Rows(0).Item(col).ToString()) Then
+                    mdlCommon.SetErrPro(grcDanhSach, ErrorProvider1, "Bạn hãy nhập số giờ !", ErrorIconAlignment.MiddleLeft)
+                    If objFoCus Is Nothing Then
+                        objFoCus = grcDanhSach
+                    End If
+                    Exit For
+                End If
+            Next
         End If
 
         If objFoCus Is Nothing Then
