@@ -29,7 +29,7 @@ Public Class frmPhanBo
                 Dim dr As DataRow = dt.NewRow
                 dr("Thu") = Thu
                 If EnumNConst.Thu_ket_thuc = EnumNConst.eTHU.CHU_NHAT AndAlso Thu = EnumNConst.Thu_ket_thuc Then dr("Thu") = "CN"
-                dr("Tiet") = (Tiet + 1).ToString & "-" & ((Tiet + 1) * 3).ToString
+                dr("Tiet") = (Tiet * 3 + 1).ToString & "-" & ((Tiet + 1) * 3).ToString
                 Dim nTiet As Integer = Tiet * 3
                 Dim nDen_Tiet As Integer = ((Tiet + 1) * 3) - 1
                 ' Keeps events that overlap both the week range and this block of periods; an
