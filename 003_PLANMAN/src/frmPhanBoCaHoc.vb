@@ -104,6 +104,7 @@ Public Class frmPhanBoCaHoc
                 MessageBox.Show("Bạn chưa chọn lớp nào!!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Question)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message)
         End Try
     End Sub
 
@@ -138,6 +139,7 @@ Public Class frmPhanBoCaHoc
                 MessageBox.Show("Bạn chưa chọn lớp nào!!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Question)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message)
         End Try
     End Sub
 
@@ -169,6 +171,7 @@ Public Class frmPhanBoCaHoc
                 MessageBox.Show("Bạn chưa chọn lớp nào!!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Question)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message)
         End Try
     End Sub
 
@@ -200,6 +203,7 @@ Public Class frmPhanBoCaHoc
                 MessageBox.Show("Bạn chưa chọn lớp nào!!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Question)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message)
         End Try
     End Sub
 
@@ -233,6 +237,7 @@ Public Class frmPhanBoCaHoc
                 MessageBox.Show("Bạn chưa chọn lớp nào!!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Question)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message)
         End Try
     End Sub
 End Class
