@@ -155,7 +155,7 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
             Dim Top = bgrvDanhSach.TopRowIndex
             Dim fc = bgrvDanhSach.FocusedRowHandle
             Dim cnt As Integer = 0
-            Dim dt As DataTable = CType(grcDanhSach.DataSource, DataTable)
+            Dim dt As DataTable = CType(grcDanhSach.DataSource, DataView).Table
             With dt
                 For i As Integer = 0 To .Rows.Count - 1
                     ' Only ticked rows are renamed and flagged. When none are ticked, the user is
@@ -172,7 +172,7 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
                 If cnt = 0 Then
                     MessageBox.Show("Vui lòng chọn 1 hoặc nhiều lớp tín chỉ.(Tip: Double click vào lề trái của lưới để chọn tất cả)", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
-                grcDanhSach.DataSource = dt
+                grcDanhSach.DataSource = dt.DefaultView
             End With
             bgrvDanhSach.TopRowIndex = Top
             bgrvDanhSach.FocusedRowHandle = fc
@@ -190,12 +190,12 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
             ' double click ticks every row and the next one clears them.
             Dim checked As Boolean = grcDanhSach.Tag
             grcDanhSach.Tag = Not checked
-            Dim dt As DataTable = CType(grcDanhSach.DataSource, DataTable)
+            Dim dt As DataTable = CType(grcDanhSach.DataSource, DataView).Table
             With dt
                 For i As Integer = 0 To .Rows.Count - 1
                     .Rows(i)("Chon") = Not checked
                 Next
-                grcDanhSach.DataSource = dt
+                grcDanhSach.DataSource = dt.DefaultView
             End With
             bgrvDanhSach.TopRowIndex = Top
             bgrvDanhSach.FocusedRowHandle = fc
@@ -407,7 +407,7 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
     Private Sub bgrvDanhSach_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles bgrvDanhSach.FocusedRowChanged
         Try
             Dim top = grvDaoTao.TopRowIndex
-            Dim fc = grvDanhSach.FocusedRowHandle
+            Dim fc = grvDaoTao.FocusedRowHandle
             Dim topNo = grvDaoTaoChuaChon.TopRowIndex
             Dim fcNo = grvDaoTaoChuaChon.FocusedRowHandle
             Dim ID_mon As Integer = bgrvDanhSach.GetFocusedDataRow()("ID_mon").ToString
@@ -455,7 +455,7 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
                     Dim dr = dtMon.Select("ID_mon='" & ID_mon & "'")
                     If dr.Length > 0 Then
                         Dim id_mon_tuong_tu As Integer = IIf(IsNumeric(dr(0)("ID_bm")), dr(0)("ID_bm"), 0)
-                        Dim dv As DataView = dtGiaoVienMain.DefaultView
+                        Dim dv As New DataView(dtGiaoVienMain)
                         dv.RowFilter = "ID_bm=" & id_mon_tuong_tu
                         grcGiaoVien.DataSource = dv.ToTable
                         grvGiaoVien.ExpandAllGroups()
@@ -481,7 +481,7 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
                     Dim arr() As String = dts.Split(",")
                     dts = "0"
                     For i = 0 To arr.Length - 1
-                        If Not arr(i) = ID_dt.ToString Then
+                        If Not arr(i) = ID_dt.ToString AndAlso arr(i) <> "0" AndAlso arr(i) <> "" Then
                             dts &= "," & arr(i)
                         End If
                     Next
@@ -500,6 +500,7 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
                 bgrvDanhSach_FocusedRowChanged(Nothing, Nothing)
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
