@@ -167,6 +167,11 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
             Dim ID_dts As String = "_", ID_lops As String
             ID_lops = bgrvDanhSach.GetFocusedDataRow()("ID_lops").ToString
             Dim ID_lop_tc As String = bgrvDanhSach.GetFocusedDataRow()("ID_lop_tc").ToString
+            For i = 0 To dtSouce.Rows.Count - 1
+                If dtSouce.Rows(i)("Chon").ToString.ToLower = "true" Then
+                    ID_lop_tc = ID_lop_tc & "," & dtSouce.Rows(i)("ID_lop_tc").ToString
+                End If
+            Next
             Dim arrID_lops() As String = ID_lops.Split(",")
             Dim strSql As String
             ID_lops = String.Empty
@@ -196,8 +201,8 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
             ID_dts = ID_dts.Replace("_,", "").Replace("_", "")
             strSql = "Update PLAN_LopTinChi_TC set ID_dts='" & ID_dts & "', ID_lops='" & ID_lops & "' where ID_lop_tc IN(" & ID_lop_tc & ")"
             Connect.Execute(strSql)
-            ' Every locally ticked row gets the same lists. The UPDATE above writes only the
-            ' focused section's ID_lop_tc.
+            ' Every locally ticked row gets the same lists. The UPDATE above writes the focused
+            ' section and every ticked section.
             For i = 0 To dtSouce.Rows.Count - 1
                 If dtSouce.Rows(i)("Chon").ToString.ToLower = "true" Then
                     dtSouce.Rows(i)("ID_dts") = ID_dts
@@ -229,7 +234,7 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
                 ' The trailing comma lets the last entry match ",id," as well, so 1 is not
                 ' mistaken for part of 12.
                 Dim strLopCheck = ID_lops & ","
-                If Not strLopCheck.Contains("," & arrID_lops(i) & ",") Then
+                If arrID_lops(i) <> "" AndAlso Not strLopCheck.Contains("," & arrID_lops(i) & ",") Then
                     ID_lops = ID_lops & "," & arrID_lops(i)
                 End If
             Next
@@ -468,6 +473,7 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
             ' Re-reads the round so isKyPhu and mKy_dang_ky match the stored state.
             cmbTuanThu_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
