@@ -49,7 +49,7 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
             ' Reload so the grid shows the class under its new course.
             btnReload_Click(Nothing, Nothing)
         Catch ex As Exception
-
+            Mdlmsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
         
     End Sub
@@ -75,7 +75,7 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
             _Bussiness.Execute(Sql)
             btnReload_Click(Nothing, Nothing)
         Catch ex As Exception
-
+            Mdlmsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
        
     End Sub
@@ -83,10 +83,12 @@ Partial Public Class frmPhanQuanLyDieuPhoiMon_LopTinChi
         Try
             Dim ID_lop_tc = bgrvDanhSach.GetFocusedRowCellValue("ID_lop_tc")
             If ID_lop_tc = 0 Then Exit Sub
-            Dim Sql = "SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=" & CLng(ID_lop_tc) & " AND Huy_lop=0"
+            Dim ID_mon_tc = bgrvDanhSach.GetFocusedRowCellValue("ID_mon_tc")
+            Dim Sql = "SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=" & CLng(ID_mon_tc) & " AND Huy_lop=0"
             Dim _Bussiness As New ESS.Bussines.DanhMuc_Bussines
             Dim Table = _Bussiness.LoadDanhMuc(Sql)
         Catch ex As Exception
+            Mdlmsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
 
