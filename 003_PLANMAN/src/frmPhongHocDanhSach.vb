@@ -88,6 +88,7 @@ Public Class frmPhongHocDanhSach
             ' reload.
             grcDanhSach.DataSource = data
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message)
         Finally
 
         End Try
@@ -273,7 +274,7 @@ Public Class frmPhongHocDanhSach
             End If
 
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message)
         End Try
     End Sub
 
@@ -391,7 +392,7 @@ Public Class frmPhongHocDanhSach
                 MessageBox.Show("Thành công./.", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message)
         End Try
     End Sub
 
