@@ -220,7 +220,7 @@ Public Class frmSaoChepAllNamCuSangNamMoi
             dt.Rows(i)("Ten_lop") = Ten_lop
         Next
         Dim dv = dt.DefaultView
-        dv.Sort = "ID_chuyen_nganh,Khoa_hoc,Ten_lop"
+        dv.Sort = "ID_chuyen_nganh,Khoa_hoc,ID_he,Ten_lop"
         dt = dv.ToTable
         dt.Columns.Add("STT_lop", GetType(Integer))
         Dim ID_chuyen_nganh As Integer = 0
@@ -311,6 +311,8 @@ Public Class frmSaoChepAllNamCuSangNamMoi
                 isUpdate = dtKHM.Rows.Count > 0
                 If dtKHM_copy.Rows.Count > 0 Then
                     ID_kh_mon_from = dtKHM_copy.Rows(0)("ID_kh_mon")
+                ElseIf Not isUpdate Then
+                    Continue For
                 End If
                 If Not isUpdate Then
                     sSQL = "INSERT INTO PLAN_KeHoachMon (Hoc_ky,Nam_hoc,ID_lop,ID_mon,Ly_thuyet,Thuc_hanh,Bai_tap,Bai_tap_lon,Thuc_tap,So_hoc_trinh,So_top,STT_mon,ID_cb,ID_lop_ghep,Fix,ID_hinh_thuc) " _
