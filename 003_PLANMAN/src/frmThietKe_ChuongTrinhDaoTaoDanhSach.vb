@@ -47,6 +47,7 @@ Public Class frmThietKe_ChuongTrinhDaoTaoDanhSach
     Private Sub btnSua_Click(sender As Object, e As EventArgs) Handles btnSua.Click
         Try
             Dim dr = grvDanhSach.GetFocusedDataRow()
+            If Not IsNothing(dr) AndAlso Not IsDBNull(dr.Item("ID_dt")) AndAlso CLng(dr.Item("ID_dt")) = 0 Then dr = Nothing
             Dim frm = New frmThietKe_ChuongTrinhDaoTaoItem(dr)
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
