@@ -106,6 +106,7 @@ Partial Class frmThietKe_ChuongTrinhDaoTaoItem
         'nrSo_hoc_trinh
         '
         Me.nrSo_hoc_trinh.Location = New System.Drawing.Point(114, 39)
+        Me.nrSo_hoc_trinh.Maximum = Decimal.MaxValue
         Me.nrSo_hoc_trinh.Name = "nrSo_hoc_trinh"
         Me.nrSo_hoc_trinh.Size = New System.Drawing.Size(52, 25)
         Me.nrSo_hoc_trinh.TabIndex = 3
