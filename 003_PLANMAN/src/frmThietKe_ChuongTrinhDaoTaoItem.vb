@@ -24,7 +24,8 @@ Public Class frmThietKe_ChuongTrinhDaoTaoItem
                 txtGhi_chu.Text = mdr("Ghi_chu").ToString
             End If
         Catch ex As Exception
-
+            btnCatNhat.Enabled = False
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
