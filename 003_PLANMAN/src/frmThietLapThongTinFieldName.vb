@@ -23,6 +23,8 @@ Public Class frmThietLapThongTinFieldName
             Dim isEdit As Integer = 1
             Dim captionactive As String = ""
             For Each Row As DataRow In tbl.Rows
+                isActive = 1
+                isEdit = 1
                 If Not String.IsNullOrEmpty(Row("Caption").ToString) Then
                     captionactive = Row("Caption")
                 Else
@@ -47,6 +49,7 @@ Public Class frmThietLapThongTinFieldName
             Me.Tag = True
             MessageBox.Show("Thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
