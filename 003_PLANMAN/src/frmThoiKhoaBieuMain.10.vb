@@ -158,6 +158,7 @@ Partial Public Class frmThoiKhoaBieuMain
             Dim rpt As New rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy(dtTable.DefaultView, dtB, dtG, ten_hv, Hoc_ky, Nam_hoc, cmbTuan.Text, ten_bm, lop)
             mdlCommon.PrintXtraReport(rpt)
         Catch ex As Exception
+            Call mdlMsg.Thongbao(ex.Message, vbCritical, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -199,6 +200,7 @@ Partial Public Class frmThoiKhoaBieuMain
 
             Call mdlMsg.Thongbao("Tạo sự kiện thành công !", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            Call mdlMsg.Thongbao(ex.Message, vbCritical, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
