@@ -90,6 +90,7 @@ Partial Public Class frmThoiKhoaBieuMain
                                     Dim ktkb As New Xep_ThoiKhoaBieu_BLL
                                     ktkb.InsertDB_TKB(su_kien)
                                 Catch ex As Exception
+                                    Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                                 End Try
                             Next
                         Else
@@ -121,12 +122,12 @@ Partial Public Class frmThoiKhoaBieuMain
                     End If
 
                 Catch ex As Exception
-
+                    Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End Try
 
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub all_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles all.CheckedChanged
@@ -155,7 +156,7 @@ Partial Public Class frmThoiKhoaBieuMain
                 _DanhMuc.Execute(str_insert)
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
