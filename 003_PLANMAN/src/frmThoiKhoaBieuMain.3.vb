@@ -71,6 +71,7 @@ Partial Public Class frmThoiKhoaBieuMain
             Excel_Export()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -342,7 +343,7 @@ Partial Public Class frmThoiKhoaBieuMain
                 ' Stored Thu and Tiet are shifted by +2 and +1 for display. An unplaced event (Thu
                 ' = -1) therefore shows Thu = 1, which the loop below turns into zeros.
                 Dim strSQL As String = "SELECT Locked,ID,Ten_lop,'(' + Ky_hieu + ')-' + Ten_mon AS Ten_mon,a.Ca_hoc AS Ca,Thu+2 AS Thu,CASE WHEN a.Ca_hoc=0 THEN N'Sáng'WHEN a.Ca_hoc=1 then N'Chiều'WHEN a.Ca_hoc=2 then N'Tối'ELSE '' END AS Ca_hoc,Tiet+1 Cap_tiet,So_tiet,Tu_tiet FROM PLAN_SuKiens a INNER JOIN dmMonHoc b ON a.ID_mon=b.ID_mon INNER JOIN STU_Lop c ON a.ID_lop=c.ID_lop WHERE ID_kh_tuan="
-                strSQL &= CInt(cmbTuan.SelectedValue) & " ORDER BY Ten_lop,Thu,Ca_hoc"
+                strSQL &= CInt(cmbTuan.SelectedValue) & " ORDER BY Ten_lop,Thu,a.Ca_hoc"
                 Dim objDBM As New ESS.Bussines.DanhMuc_Bussines
                 Dim dt As DataTable = objDBM.LoadDanhMuc(strSQL)
                 For i As Integer = 0 To dt.Rows.Count - 1
