@@ -228,6 +228,7 @@ Partial Public Class frmThoiKhoaBieuMain
                     ' Each source column named "d.s" (day d and slot s, both counting from 0) is
                     ' copied to N(d*4+s+1). For example, "2.3" lands in N12. If a source column is
                     ' missing, the lookup throws and the error ends up in the message box below.
+                    ' Saturday columns ("5.s") are copied only when the source has them.
                     For Each row As DataRow In dtSource.Rows
                         Dim rnew As DataRow = dtMain.NewRow
                         rnew("Ten_lop") = row("Ten_lop")
@@ -252,6 +253,12 @@ Partial Public Class frmThoiKhoaBieuMain
                         rnew("N18") = row("4.1")
                         rnew("N19") = row("4.2")
                         rnew("N20") = row("4.3")
+                        If dtSource.Columns.Contains("5.0") Then
+                            rnew("N21") = row("5.0")
+                            rnew("N22") = row("5.1")
+                            rnew("N23") = row("5.2")
+                            rnew("N24") = row("5.3")
+                        End If
                         dtMain.Rows.Add(rnew)
                     Next
                     Tieu_de = "THỜI KHÓA BIỂU TUẦN THỨ " & tuan
