@@ -171,7 +171,7 @@ Partial Public Class frmThoiKhoaBieuMain
     End Sub
     ''' <summary>
     ''' Fills missing events for the week, then reruns the week handler so the grid shows them. Any
-    ''' exception ends the handler without a message, so the success notice only appears when both
+    ''' exception ends the handler with its message shown, so the success notice only appears when both
     ''' updates and the reload finish.
     ''' </summary>
     Private Sub cmdTaoSuKien_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTaoSuKien.Click
@@ -181,7 +181,7 @@ Partial Public Class frmThoiKhoaBieuMain
             cmbTuan_SelectedIndexChanged(sender, e)
             Thongbao("Tạo sự kiện thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -372,7 +372,8 @@ Partial Public Class frmThoiKhoaBieuMain
                 Thongbao("Đã ghi thành công !!!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
