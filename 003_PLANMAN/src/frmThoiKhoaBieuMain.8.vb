@@ -31,7 +31,7 @@ Partial Public Class frmThoiKhoaBieuMain
             Dim dt_TuanHoc As DataTable = objDM.LoadDanhMuc(mssql)
             If dt_TuanHoc.Rows.Count > 0 Then
                 Dim tu_ngay As Date = CDate(dt_TuanHoc.Rows(0)("Tu_ngay"))
-                Dim den_ngay As Date = CDate(dt_TuanHoc.Rows(dt_TuanHoc.Rows.Count - 1)("Tu_ngay"))
+                Dim den_ngay As Date = CDate(dt_TuanHoc.Rows(dt_TuanHoc.Rows.Count - 1)("Den_ngay"))
                 mssql = "SELECT * FROM PLAN_HocKyDangKy_TC WHERE Hoc_ky=" + HocKySql() + " AND Nam_hoc='" + NamHocSql() + "'"
                 Dim dt_dotDangKy As DataTable = objDM.LoadDanhMuc(mssql)
                 ' The registration period is only inserted when none exists for this semester, so
@@ -79,7 +79,7 @@ Partial Public Class frmThoiKhoaBieuMain
                         ' Counts enrolled students per class whose system, intake and major match
                         ' a class that has events for this subject in the semester. Each class
                         ' becomes one section.
-                        mssql = "SELECT a.ID_lop,COUNT(*) AS So_SV FROM STU_Lop a INNER JOIN STU_DanhSach b ON a.ID_lop=b.ID_lop INNER JOIN (SELECT DISTINCT L.* FROM PLAN_KeHoachKy a  INNER JOIN PLAN_KeHoachNam b ON a.Nam_hoc=b.Nam_hoc  INNER JOIN PLAN_KeHoachTuan c ON b.ID_kh=c.ID_kh INNER JOIN PLAN_Sukiens d ON c.ID_kh_tuan=d.ID_kh_tuan  INNER JOIN STU_Lop l ON d.ID_lop=l.ID_lop WHERE  Hoc_ky=" + HocKySql() + " AND b.Nam_hoc='" + NamHocSql() + "' AND ID_mon in (" + In_ID_mon + ")) l ON a.ID_he=l.ID_he AND a.Khoa_hoc=l.Khoa_hoc AND a.ID_chuyen_nganh=L.ID_chuyen_nganh GROUP BY a.ID_lop"
+                        mssql = "SELECT a.ID_lop,COUNT(*) AS So_SV FROM STU_Lop a INNER JOIN STU_DanhSach b ON a.ID_lop=b.ID_lop INNER JOIN (SELECT DISTINCT L.ID_he,L.Khoa_hoc,L.ID_chuyen_nganh FROM PLAN_KeHoachKy a  INNER JOIN PLAN_KeHoachNam b ON a.Nam_hoc=b.Nam_hoc  INNER JOIN PLAN_KeHoachTuan c ON b.ID_kh=c.ID_kh INNER JOIN PLAN_Sukiens d ON c.ID_kh_tuan=d.ID_kh_tuan  INNER JOIN STU_Lop l ON d.ID_lop=l.ID_lop WHERE  Hoc_ky=" + HocKySql() + " AND b.Nam_hoc='" + NamHocSql() + "' AND ID_mon in (" + In_ID_mon + ")) l ON a.ID_he=l.ID_he AND a.Khoa_hoc=l.Khoa_hoc AND a.ID_chuyen_nganh=L.ID_chuyen_nganh GROUP BY a.ID_lop"
                         Dim dt_lop = objDM.LoadDanhMuc(mssql)
                         For y As Integer = 0 To dt_lop.Rows.Count - 1
                             Dim obj_LopTC As ESS.Objects.ESSLopTinChi = New ESS.Objects.ESSLopTinChi
@@ -154,7 +154,7 @@ Partial Public Class frmThoiKhoaBieuMain
                                     ' Copied sessions already carry a day and period, so they are
                                     ' stored as scheduled.
                                     obj_suKien.Da_xep_lich = True
-                                    If dt_ngay.Rows.Count > 0 Then
+                                    If dt_ngay.Rows.Count > 0 AndAlso Not IsDBNull(dt_ngay.Rows(0)("Tu_ngay")) AndAlso Not IsDBNull(dt_ngay.Rows(0)("Den_ngay")) Then
                                         obj_suKien.Tu_ngay = dt_ngay.Rows(0)("Tu_ngay")
                                         obj_suKien.Den_ngay = dt_ngay.Rows(0)("Den_ngay")
                                     End If
