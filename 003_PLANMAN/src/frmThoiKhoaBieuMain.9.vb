@@ -112,7 +112,7 @@ Partial Public Class frmThoiKhoaBieuMain
 
 
                                         If Dt.Rows(index_Top_thu - 1)("Top_thu").ToString = "" Then
-                                            suKien.Top_thu = 0
+                                            suKien.Top_thu = index_Top_thu
                                         Else
                                             suKien.Top_thu = Dt.Rows(index_Top_thu - 1)("Top_thu")
                                         End If
@@ -243,7 +243,7 @@ Partial Public Class frmThoiKhoaBieuMain
 
 
                                         If Dt.Rows(index_Top_thu - 1)("Top_thu").ToString = "" Then
-                                            suKien.Top_thu = 0
+                                            suKien.Top_thu = index_Top_thu
                                         Else
                                             suKien.Top_thu = Dt.Rows(index_Top_thu - 1)("Top_thu")
                                         End If
