@@ -111,7 +111,7 @@ Public Class frmThoiKhoaBieu_TuDong_View
             ' khac thì add nhóm vào xen và giữ thông tin tuần.. đưa cho 1 biến tạm = text
             Dim lsXen As New List(Of Integer)
             ' Sentinel bounds so the first row sets both limits. With no rows the week loop never
-            ' runs, lsXen holds only 0, no phase is built and the weekly grid comes out empty.
+            ' runs, lsXen holds only 1, no phase is built and the weekly grid comes out empty.
             Dim Tu_tuan As Integer = 99999
             Dim Den_tuan As Integer = 0
             For j = 0 To dt.Rows.Count - 1
@@ -140,16 +140,16 @@ Public Class frmThoiKhoaBieu_TuDong_View
                     Temp = Tempnhom
                 End If
             Next
-            ' The last week is added as a closing bound so the final phase has an end.
-            If Not lsXen.Contains(Den_tuan) Then lsXen.Add(Den_tuan)
+            ' The week after the last is added as a closing bound so the final phase has an end.
+            lsXen.Add(Den_tuan + 1)
             lsXen = lsXen.OrderBy(Function(z) z).ToList
             Dim lsGiaiDoan As New List(Of GiaiDoan)
             For i = 0 To lsXen.Count - 2
                 If i = lsXen.Count - 2 Then
-                    ' The last phase's label ends on the closing week itself, while its range
-                    ' stops one week earlier. Example: breaks 1, 5, 11, 15 give "Tuần 1 - 4",
+                    ' The last phase's label and range end one week before the closing bound.
+                    ' Example: breaks 1, 5, 11, 16 give "Tuần 1 - 4",
                     ' "Tuần 5 - 10" and "Tuần 11 - 15".
-                    lsGiaiDoan.Add(New GiaiDoan(lsXen(i), lsXen(i + 1) - 1, "Tuần " & lsXen(i) & " - " & lsXen(i + 1)))
+                    lsGiaiDoan.Add(New GiaiDoan(lsXen(i), lsXen(i + 1) - 1, "Tuần " & lsXen(i) & " - " & lsXen(i + 1) - 1))
                 Else
                     lsGiaiDoan.Add(New GiaiDoan(lsXen(i), lsXen(i + 1) - 1, "Tuần " & lsXen(i) & " - " & lsXen(i + 1) - 1))
                 End If
@@ -324,11 +324,11 @@ Public Class frmThoiKhoaBieu_TuDong_View
     Private Sub btnLuu_Click(sender As Object, e As EventArgs) Handles btnLuu.Click
         Try
             ' Copies teacher, room, weekday and period from this run's details onto the matching
-            ' events by ID. On failure no message is shown.
-            Connect.Execute(" UPDATE PLAN_SukiensTinChi_TC SET ID_cb = b.ID_cb, ID_phong = b.ID_phong, Thu =b.Thu, Tiet = b.Tiet  FROM PLAN_SukiensTinChi_TC a JOIN  Plan_ThamSoHocHoiChiTiet b ON b.ID = a.ID And b.ID_tham_so_hoc_hoi = " & ID_tham_so_hoc_hoi)
+            ' events by ID, skipping rows that could not be placed. On failure the error is shown.
+            Connect.Execute(" UPDATE PLAN_SukiensTinChi_TC SET ID_cb = b.ID_cb, ID_phong = b.ID_phong, Thu =b.Thu, Tiet = b.Tiet  FROM PLAN_SukiensTinChi_TC a JOIN  Plan_ThamSoHocHoiChiTiet b ON b.ID = a.ID And b.Thu >= 0 And b.ID_tham_so_hoc_hoi = " & ID_tham_so_hoc_hoi)
             Thongbao("Thành công")
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         End Try
     End Sub
 
