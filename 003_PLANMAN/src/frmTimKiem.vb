@@ -2,6 +2,7 @@ Imports ESS.Bussines
 Imports System.Data
 Imports ESSUtility
 Imports System.Drawing.Drawing2D
+Imports System.Globalization
 Imports TorvoLor
 Public Class frmTimKiem
 
@@ -309,6 +310,7 @@ Public Class frmTimKiem
             .Width = 60
         End With
         grdViewKetQua.Columns.Add(Thu)
+        grdViewKetQua.Columns.Add(Tiet)
        
         Dim So_tiet As New DataGridViewTextBoxColumn
         With So_tiet
@@ -555,10 +557,10 @@ Public Class frmTimKiem
             dk_tkb = dk_tkb + " AND sk.Ca_hoc=" + cmbCa.SelectedIndex.ToString
         End If
         If dtpTu_ngay.Checked = True Then
-            dk_tkb = dk_tkb + " AND t.Tu_ngay>='" + dtpTu_ngay.Value.ToString + "'"
+            dk_tkb = dk_tkb + " AND t.Tu_ngay>='" + dtpTu_ngay.Value.ToString("yyyy-MM-dd'T'HH:mm:ss", CultureInfo.InvariantCulture) + "'"
         End If
         If dtpDen_ngay.Checked = True Then
-            dk_tkb = dk_tkb + " AND t.Den_ngay<='" + dtpDen_ngay.Value.ToString + "'"
+            dk_tkb = dk_tkb + " AND t.Den_ngay<='" + dtpDen_ngay.Value.ToString("yyyy-MM-dd'T'HH:mm:ss", CultureInfo.InvariantCulture) + "'"
         End If
         If cmbTuan_thu.SelectedValue > 0 Then
             dk_tkb = dk_tkb + " AND sk.ID_kh_tuan=" + cmbTuan_thu.SelectedValue.ToString
