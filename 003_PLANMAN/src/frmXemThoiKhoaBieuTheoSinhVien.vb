@@ -52,6 +52,9 @@ Public Class frmXemThoiKhoaBieuTheoSinhVien
                               " STU_Lop c ON c.ID_lop = b.ID_lop JOIN " +
                               " dmChuyenNganh d ON d.ID_chuyen_nganh = c.ID_chuyen_nganh " +
                               " WHERE a.Ma_sv =  N'" + txtMa_sv.Text.Trim.Replace("'", "''") + "'", False, CType(300, CacheConnect.CacheExpiryTime))
+            grcDanhSach.DataSource = Nothing
+            grcDanhSachKieuTuan.DataSource = Nothing
+            grcDanhSachDangKy.DataSource = Nothing
             If dtSinhVien.Rows.Count > 0 Then
                 mID_sv = dtSinhVien.Rows(0)("ID_sv").ToString
                 lbThongTin.Text = dtSinhVien.Rows(0)("Ho_ten") & " - Lớp: " & dtSinhVien.Rows(0)("Ten_lop") & " - CN: " & dtSinhVien.Rows(0)("Chuyen_nganh")
@@ -166,7 +169,7 @@ Public Class frmXemThoiKhoaBieuTheoSinhVien
                     dr.Columns.Add("Tu_den_ngay")
                     dr.Columns.Add("Tu_den_tuan")
                     For Each row As DataRow In dr.Rows
-                        Dim arr = dtHocKy_Dot.Select("Group = '" & row("Group") & "' AND Ten_lop_hp = '" & row("Ten_lop_hp") & "' AND Ky_hieu = '" & row("Ky_hieu") & "' AND Thu = '" & row("Thu") & "' AND So_phong = '" & row("So_phong") & "' AND So_tiet = '" & row("So_tiet") & "' AND Tiet = '" & row("Tiet") & "'")
+                        Dim arr = dtHocKy_Dot.Select("Group = '" & row("Group") & "' AND Ten_lop_hp = '" & row("Ten_lop_hp").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & row("Ky_hieu").ToString.Replace("'", "''") & "' AND Thu = '" & row("Thu") & "' AND So_phong = '" & row("So_phong").ToString.Replace("'", "''") & "' AND So_tiet = '" & row("So_tiet") & "' AND Tiet = '" & row("Tiet") & "' AND Ma_cb = '" & row("Ma_cb").ToString().Replace("'", "''") & "'")
                         If arr.Length > 0 Then
                             ' Dates are looked up in the week plan of the first matching session's
                             ' year.
@@ -549,7 +552,7 @@ ORDER BY h.Nam_hoc, h.Hoc_ky, h.Dot", mID_sv.Replace("'", "''"), str)
             End If
             Dim saveFileDialog1 As New SaveFileDialog()
             saveFileDialog1.Filter = "Excel Files (*.xlsx*)|*.xlsx"
-            ' The file opens after saving. Any failure ends the export with no message.
+            ' The file opens after saving. Any failure ends the export with a message.
             If saveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 workbook.SaveToFile(saveFileDialog1.FileName, Spire.Xls.ExcelVersion.Version2013)
 
@@ -557,7 +560,7 @@ ORDER BY h.Nam_hoc, h.Hoc_ky, h.Dot", mID_sv.Replace("'", "''"), str)
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
