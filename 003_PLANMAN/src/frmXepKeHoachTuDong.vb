@@ -39,7 +39,7 @@ Public Class frmXepKeHoachTuDong
         Try
             Dim dsBusiness As New ESS.Bussines.DanhMuc_Bussines
             Dim dtTemp As New DataTable
-            Dim sSQL As String = "SELECT Count(*) AS So_ke_hoach,a.ID_lop FROM PLAN_KeHoachLop a INNER JOIN dmKeHoachKyHieu b ON a.ID_ky_hieu=b.ID_ky_hieu INNER JOIN PLAN_KeHoachTuan c ON a.ID_kh_tuan=c.ID_kh_tuan INNER JOIN PLAN_KeHoachNam d ON c.ID_kh=d.ID_kh INNER JOIN PLAN_KeHoachKy e ON c.Tuan_thu>=Tu_tuan AND c.Tuan_thu<=Den_tuan AND e.Nam_hoc=d.Nam_hoc INNER JOIN STU_LOP f ON a.ID_lop=f.ID_lop WHERE a.ID_ky_hieu in (6,21) AND a.ID_ky_hieu<>10  AND d.Nam_hoc='" & Replace(mNam_hoc, "'", "''") & "' AND e.Hoc_ky=" & mHoc_ky
+            Dim sSQL As String = "SELECT SUM(CASE WHEN a.ID_ky_hieu=6 THEN 1 ELSE 0 END) AS So_ke_hoach,a.ID_lop FROM PLAN_KeHoachLop a INNER JOIN dmKeHoachKyHieu b ON a.ID_ky_hieu=b.ID_ky_hieu INNER JOIN PLAN_KeHoachTuan c ON a.ID_kh_tuan=c.ID_kh_tuan INNER JOIN PLAN_KeHoachNam d ON c.ID_kh=d.ID_kh INNER JOIN PLAN_KeHoachKy e ON c.Tuan_thu>=Tu_tuan AND c.Tuan_thu<=Den_tuan AND e.Nam_hoc=d.Nam_hoc INNER JOIN STU_LOP f ON a.ID_lop=f.ID_lop WHERE a.ID_ky_hieu in (6,21) AND a.ID_ky_hieu<>10  AND d.Nam_hoc='" & Replace(mNam_hoc, "'", "''") & "' AND e.Hoc_ky=" & mHoc_ky
             ' 1=1 lets every optional filter start with AND. A filter with empty combo text is
             ' left out.
             Dim sFilter = " AND 1=1"
@@ -92,12 +92,14 @@ Public Class frmXepKeHoachTuDong
 
                         Dim dtCT As DataTable = dsBusiness.LoadDanhMuc(sSQL)
                         Dim So_tiet_HK_Con As Integer = dt.Rows(j).Item("Ly_thuyet")
+                        Dim dtDaXep As DataTable = ESSConnect.Connect.SelectTable("SELECT COUNT(*) AS So_dong FROM PLAN_KeHoachMonChiTiet WHERE ID_kh_mon=@ID_kh_mon", {New SqlClient.SqlParameter("@ID_kh_mon", dt.Rows(j).Item("ID_kh_mon"))})
+                        If dtDaXep.Rows(0).Item("So_dong") > 0 Then So_tiet_HK_Con = 0
                         For idy As Integer = 0 To dtCT.Rows.Count - 1
                             If So_tiet_HK_Con <= 0 Then
                                 Exit For
                             End If
-                            ' Only weeks with symbol 6 receive a row. Weeks with symbol 21 count
-                            ' toward So_ke_hoach but are passed over here.
+                            ' Only weeks with symbol 6 receive a row. Weeks with symbol 21 are not
+                            ' counted in So_ke_hoach and are passed over here.
                             If dtCT.Rows(idy).Item("ID_ky_hieu") = 6 Then
                                 If So_tiet_HK_Con >= So_tiet_TQ Then
                                     sSQL = "INSERT INTO PLAN_KeHoachMonChiTiet (ID_kh_tuan,ID_kh_mon,So_tiet_ly_thuyet) VALUES (" & dtCT.Rows(idy).Item("ID_kh_tuan") & "," & dt.Rows(j).Item("ID_kh_mon") & "," & So_tiet_TQ & ")"
@@ -117,6 +119,7 @@ Public Class frmXepKeHoachTuDong
             Next
             Thongbao("Xếp kế hoạch tự động thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
