@@ -127,7 +127,7 @@ Partial Public Class frmXepLichThuCong_New
                     Dim SK = mListSuKien.Where(Function(x) x.ID = id).FirstOrDefault
                     If Not IsNothing(SK) Then
                         For t = mTiet_bat_dau To mTiet_ket_thuc
-                            If SK.isXep = True AndAlso t >= SK.Tiet AndAlso t <= SK.Tiet + mSuKien.So_tiet - 1 Then
+                            If SK.isXep = True AndAlso t >= SK.Tiet AndAlso t <= SK.Tiet + SK.So_tiet - 1 Then
                                 Dim dr As DataRow() = dtTKB.Select("Tiet='" & t + 1 & "'")
                                 ' A session whose day falls outside mThu_bat_dau..mThu_ket_thuc
                                 ' has no column and is skipped. Rows are found by the 1-based Tiet
@@ -149,6 +149,7 @@ Partial Public Class frmXepLichThuCong_New
             End If
             Call LoadLichPhamVi()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -267,7 +268,7 @@ Partial Public Class frmXepLichThuCong_New
         mdtLichBanPhongHoc = mbllThoiKhoaBieu.LichBanPhongHoc(Tuan_thu, ID_phong)
         mdtLichBanPhongHoc.TableName = "dtPhongHoc"
         grcPhongHoc.DataSource = mdtLichBanPhongHoc
-        grvGiaoVien.BestFitColumns()
+        grvPhongHoc.BestFitColumns()
     End Sub
 
 
