@@ -97,8 +97,8 @@ Partial Public Class frmXepLichThuCong_New
     End Sub
     ''' <summary>
     ''' Applies the new week range and period count to the session first, because both clash checks
-    ''' read the ranges from the session itself. On a teacher or room clash only Tu_tuan and
-    ''' Den_tuan are rolled back and a message is returned. An empty string means the change was
+    ''' read the ranges from the session itself. On a teacher or room clash Tu_tuan, Den_tuan and
+    ''' So_tiet are rolled back and a message is returned. An empty string means the change was
     ''' accepted.
     ''' </summary>
     Private Function DoiTuan(ID As Integer, Tu_tuan As Integer, Den_tuan As Integer, So_tiet As Integer) As String
@@ -106,6 +106,7 @@ Partial Public Class frmXepLichThuCong_New
         If Not IsNothing(objSuKienIdx) Then
             Dim Tu_tuan_pre As Integer = objSuKienIdx.Tu_tuan
             Dim Den_tuan_pre As Integer = objSuKienIdx.Den_tuan
+            Dim So_tiet_pre = objSuKienIdx.So_tiet
             objSuKienIdx.Tu_tuan = Tu_tuan
             objSuKienIdx.Den_tuan = Den_tuan
             objSuKienIdx.So_tiet = So_tiet
@@ -114,11 +115,13 @@ Partial Public Class frmXepLichThuCong_New
             If isTrungLichGiaoVien(objSuKienIdx, objSuKienIdx.Thu, objSuKienIdx.Tiet) Then
                 objSuKienIdx.Tu_tuan = Tu_tuan_pre
                 objSuKienIdx.Den_tuan = Den_tuan_pre
+                objSuKienIdx.So_tiet = So_tiet_pre
                 Return "Giáo viên " & objSuKienIdx.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
             If isTrungLichPhongHoc(objSuKienIdx, objSuKienIdx.Thu, objSuKienIdx.Tiet) Then
                 objSuKienIdx.Tu_tuan = Tu_tuan_pre
                 objSuKienIdx.Den_tuan = Den_tuan_pre
+                objSuKienIdx.So_tiet = So_tiet_pre
                 Return "Phòng học " & objSuKienIdx.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
             ' The database is written only after both clash checks pass.
@@ -248,7 +251,10 @@ Partial Public Class frmXepLichThuCong_New
             Dim hitInfo As GridHitInfo
             hitInfo = ScreenView.CalcHitInfo(New Point(e.X, e.Y))
             If Not IsNothing(hitInfo) Then
-                Dim Text As String = grvLichDaoTao.GetRowCellValue(hitInfo.RowHandle, hitInfo.Column.FieldName.ToString() & "_hide").ToString
+                Dim Text As String = ""
+                If Not IsNothing(hitInfo.Column) Then
+                    Text = Convert.ToString(grvLichDaoTao.GetRowCellValue(hitInfo.RowHandle, hitInfo.Column.FieldName.ToString() & "_hide"))
+                End If
                 If (Text = EnumNConst.eLOAI_TRUNG_SU_KIEN.SU_KIEN_CUNG_MON.ToString) Then
                     Dim tooltip = "Lớp tín chỉ khác học của cùng môn."
                     If tooltip <> ttTKB.GetToolTip(grcLichDaoTao) Then
