@@ -14,7 +14,7 @@ Partial Public Class frmXepLichThuCong_New
 
     Private Sub btnChonLop_Click(sender As Object, e As EventArgs) Handles btnChonLop.Click
         Try
-            Dim _frm As New frmXepThoiKhoaBieuTinChi_View(HienTai_bllThoiKhoaBieu, mID_khoas, mID_bms, mID_lop_tc)
+            Using _frm As New frmXepThoiKhoaBieuTinChi_View(HienTai_bllThoiKhoaBieu, mID_khoas, mID_bms, mID_lop_tc)
 
             _frm.ShowDialog()
 
@@ -28,6 +28,7 @@ Partial Public Class frmXepLichThuCong_New
                 ' reloaded sessions.
                 crdSuKien_FocusedRowChanged(Nothing, Nothing)
             End If
+            End Using
         Catch _Ex As Exception
         End Try
     End Sub
