@@ -34,13 +34,14 @@ Partial Public Class frmXepLichThuCong_New_List
             Dim skID As Integer = grvSuKien.GetFocusedRowCellValue("ID")
             Dim sk As Bussines.Su_kienModel = mListSuKien.Where(Function(t) t.ID = skID).FirstOrDefault
             If Not IsNothing(sk) Then
-                Dim frm As New lorlaVia_KiemTraLichTrongTheoLopTinChi(sk, mHoc_ky, mNam_hoc)
+                Using frm As New lorlaVia_KiemTraLichTrongTheoLopTinChi(sk, mHoc_ky, mNam_hoc)
                 frm.ShowDialog()
                 ' Sessions in ListSkAdd are saved only when the dialog leaves Tag at 1. With any
                 ' other Tag they are discarded.
                 If frm.Tag = 1 Then
                     Dim listAddSk = frm.ListSkAdd
                     If listAddSk.Count > 0 Then
+                        Try
                         For i = 0 To listAddSk.Count - 1
                             ' The session number is one more than this class's events in
                             ' mListSuKien. For example, 4 events give Buoi_so 5. The list is
@@ -55,15 +56,18 @@ Partial Public Class frmXepLichThuCong_New_List
                             mbllThoiKhoaBieu.bllSuKienTinChi.ConvertToTuanInDB(skLTAdd)
                             mbllThoiKhoaBieu.listSuKien.Add(skLTAdd)
                         Next
-                        ' The grid reloads once, after all inserts, and only if at least one
+                        Finally
+                        ' The grid reloads once, after the inserts end or one fails, and only if at least one
                         ' session was added.
                         LoadLopTinChi()
                         LoadLich()
+                        End Try
                     End If
                 End If
+                End Using
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub btnKiemTraTrungLich_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnKiemTraTrungLich.ItemClick
@@ -109,24 +113,29 @@ Partial Public Class frmXepLichThuCong_New_List
             If dtChon.Rows.Count > 0 Then
                 If MessageBox.Show("Xác nhận! Bạn muốn khóa lại " & dtChon.Rows.Count & " sự kiện đã chọn? Khi đã khóa, sự kiện không được phép chỉnh sửa!", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                     ' Each row is sent as its own UPDATE. If one fails, rows already updated stay
-                    ' locked, and the Catch skips the grid refresh below.
-                    For Each row As DataRow In dtChon.Rows
-                        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Locked = 1 WHERE ID = " & CInt(row("ID")))
-                    Next
-                    ' Sets the same Chon rows to locked in the view, so the grid shows the new
-                    ' state without a reload.
-                    For i As Integer = 0 To dv.Count - 1
-                        If dv(i)("Chon") Then
-                            dv(i)("Locked") = True
-                        End If
-                    Next
+                    ' locked, and the grid still shows them locked.
+                    Dim daKhoa As New List(Of Integer)
+                    Try
+                        For Each row As DataRow In dtChon.Rows
+                            Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Locked = 1 WHERE ID = " & CInt(row("ID")))
+                            daKhoa.Add(CInt(row("ID")))
+                        Next
+                    Finally
+                        ' Sets the updated rows to locked in the view, so the grid shows the new
+                        ' state without a reload.
+                        For i As Integer = 0 To dv.Count - 1
+                            If daKhoa.Contains(CInt(dv(i)("ID"))) Then
+                                dv(i)("Locked") = True
+                            End If
+                        Next
+                    End Try
                     MessageBox.Show("Thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             Else
                 MessageBox.Show("Bạn chưa chọn sự kiện nào!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -146,21 +155,26 @@ Partial Public Class frmXepLichThuCong_New_List
             Next
             If dtChon.Rows.Count > 0 Then
                 If MessageBox.Show("Xác nhận! Bạn muốn mở khóa " & dtChon.Rows.Count & " sự kiện đã chọn?", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                    For Each row As DataRow In dtChon.Rows
-                        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Locked = 0 WHERE ID = " & CInt(row("ID")))
-                    Next
-                    For i As Integer = 0 To dv.Count - 1
-                        If dv(i)("Chon") Then
-                            dv(i)("Locked") = False
-                        End If
-                    Next
+                    Dim daMoKhoa As New List(Of Integer)
+                    Try
+                        For Each row As DataRow In dtChon.Rows
+                            Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Locked = 0 WHERE ID = " & CInt(row("ID")))
+                            daMoKhoa.Add(CInt(row("ID")))
+                        Next
+                    Finally
+                        For i As Integer = 0 To dv.Count - 1
+                            If daMoKhoa.Contains(CInt(dv(i)("ID"))) Then
+                                dv(i)("Locked") = False
+                            End If
+                        Next
+                    End Try
                     MessageBox.Show("Thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             Else
                 MessageBox.Show("Bạn chưa chọn sự kiện nào!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -194,7 +208,11 @@ Partial Public Class frmXepLichThuCong_New_List
                             ' This sheet mirrors the grid as displayed, including its visible
                             ' columns and current filter.
                             grcSuKien.ExportToXlsx(fileName)
-                            omniBook.LoadFromFile(fileName)
+                            Try
+                                omniBook.LoadFromFile(fileName)
+                            Finally
+                                File.Delete(fileName)
+                            End Try
                             Dim sheet = omniBook.Worksheets(0)
                             sheet.Name = "Giao diện xem"
                             workbook.Worksheets.AddCopy(sheet)
@@ -272,7 +290,8 @@ Partial Public Class frmXepLichThuCong_New_List
             End If
 
         Catch ex As Exception
-
+            SplashScreenManager.CloseForm(False)
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
