@@ -81,12 +81,12 @@ Partial Public Class frmXepLichThuCong_New_List
                             o.Den_tuan = 0
 
                             If item("Ma_cb").ToString <> "" Then
-                                Dim tmp As DataRow() = tbGiaoVien.Select("Convert(Ma_cb, 'System.String') = '" & item("Ma_cb") & "'")
+                                Dim tmp As DataRow() = tbGiaoVien.Select("Convert(Ma_cb, 'System.String') = '" & item("Ma_cb").ToString.Trim.Replace("'", "''") & "'")
                                 If tmp.Count > 0 Then o.ID_cb = tmp(0)("ID_cb")
                             End If
 
                             If item("So_phong").ToString <> "" Then
-                                Dim tmp As DataRow() = tbPhong.Select("Convert(So_phong, 'System.String') = '" & item("So_phong") & "'")
+                                Dim tmp As DataRow() = tbPhong.Select("Convert(So_phong, 'System.String') = '" & item("So_phong").ToString.Trim.Replace("'", "''") & "'")
                                 If tmp.Count > 0 Then o.ID_phong = tmp(0)("ID_phong")
                             End If
 
@@ -145,6 +145,7 @@ Partial Public Class frmXepLichThuCong_New_List
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
@@ -158,7 +159,7 @@ Partial Public Class frmXepLichThuCong_New_List
             newfrm.StartPosition = FormStartPosition.CenterScreen
             newfrm.ShowDialog()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -169,7 +170,7 @@ Partial Public Class frmXepLichThuCong_New_List
             newfrm.StartPosition = FormStartPosition.CenterScreen
             newfrm.ShowDialog()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -180,13 +181,17 @@ Partial Public Class frmXepLichThuCong_New_List
             newfrm.StartPosition = FormStartPosition.CenterScreen
             newfrm.ShowDialog()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
     Private Sub btnSaoChepSuKienLopTinChi_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnSaoChepSuKienLopTinChi.ItemClick
         Try
 
+            If grvSuKien.GetFocusedDataRow Is Nothing Then
+                Thongbao("Vui lòng chọn một sự kiện", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
             Dim Id_lop_tc As Integer = grvSuKien.GetFocusedDataRow("ID_lop_tc")
 
             Dim newfrm As New lorlaVia_SaoChepSuKienLopTinChi(Ky_dang_ky, Id_lop_tc)
