@@ -111,6 +111,7 @@ Partial Public Class frmXepLichThuCong_New_List
                 LoadLopTinChi()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -208,6 +209,7 @@ Partial Public Class frmXepLichThuCong_New_List
                     End If
                     ' mdtLichBanNgayNghi must already be loaded; this loop runs for every
                     ' scheduled session.
+                    Dim tuanDaTru As New List(Of String)
                     For Each _LichBanPhanBo As DataRow In mdtLichBanNgayNghi.Rows
                         ' Rows whose week bounds are not numeric are skipped so the range
                         ' comparison below never converts a non-number.
@@ -223,9 +225,11 @@ Partial Public Class frmXepLichThuCong_New_List
                         ' the session's day and the week ranges overlap. For example, blocked
                         ' weeks 5-8 and session weeks 7-12 overlap, but blocked weeks 1-4 do not.
                         If _LichBanPhanBo("Thus").ToString.Split(",").Contains(sk.Thu) _
-                            And _LichBanPhanBo("Tu_tuan") <= sk.Den_tuan And _LichBanPhanBo("Den_tuan") >= sk.Tu_tuan Then
-                            ' Periods are added once per matching row, so a session covered by two
-                            ' blocked-day rows is counted twice.
+                            And _LichBanPhanBo("Tu_tuan") <= sk.Den_tuan And _LichBanPhanBo("Den_tuan") >= sk.Tu_tuan _
+                            And Not tuanDaTru.Contains(_LichBanPhanBo("Tu_tuan").ToString) Then
+                            ' Periods are added once per blocked week, so a day covered by two
+                            ' blocked-day rows is counted once.
+                            tuanDaTru.Add(_LichBanPhanBo("Tu_tuan").ToString)
                             So_tiet_da_xep += sk.So_tiet
 
                         End If
