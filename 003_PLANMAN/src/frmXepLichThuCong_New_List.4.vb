@@ -193,6 +193,8 @@ Partial Public Class frmXepLichThuCong_New_List
 
         Catch ex As Exception
 
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+
         End Try
 
 
@@ -227,7 +229,7 @@ Partial Public Class frmXepLichThuCong_New_List
             mdtLichBanPhongHoc.TableName = "dtPhongHoc"
 
             grcPhongHoc.DataSource = mdtLichBanPhongHoc
-            grvGiaoVien.BestFitColumns()
+            grvPhongHoc.BestFitColumns()
 
         End If
 
@@ -350,10 +352,10 @@ Partial Public Class frmXepLichThuCong_New_List
         ' Teacher IDs whose length is not exactly 36 characters are never checked.
         If sk.ID_cb.Length <> 36 Then Return False
         ' Any other placed session of the same teacher conflicts if it covers this day and
-        ' period, or if its date range overlaps this session's. Either condition alone is
-        ' enough. VB And/Or do not short-circuit, so the date conversion runs for every
+        ' period and its date range overlaps this session's. Both conditions must hold.
+        ' VB And does not short-circuit, so the date conversion runs for every
         ' session in the list.
-        Dim lstFind = mListSuKien.Where(Function(x) x.ID <> sk.ID And x.Thu >= 0 And x.Tiet >= 0 And x.ID_cb = sk.ID_cb And ((thu = x.Thu And tiet >= x.Tiet And tiet <= x.Tiet + x.So_tiet - 1) Or (mdlCommon.MyGetByTimeInt(x.Ngay_bat_dau_hoc) <= mdlCommon.MyGetByTimeInt(sk.Ngay_ket_thuc_hoc) And mdlCommon.MyGetByTimeInt(x.Ngay_ket_thuc_hoc) >= mdlCommon.MyGetByTimeInt(sk.Ngay_bat_dau_hoc)))).ToList
+        Dim lstFind = mListSuKien.Where(Function(x) x.ID <> sk.ID And x.Thu >= 0 And x.Tiet >= 0 And x.ID_cb = sk.ID_cb And ((thu = x.Thu And tiet >= x.Tiet And tiet <= x.Tiet + x.So_tiet - 1) And (mdlCommon.MyGetByTimeInt(x.Ngay_bat_dau_hoc) <= mdlCommon.MyGetByTimeInt(sk.Ngay_ket_thuc_hoc) And mdlCommon.MyGetByTimeInt(x.Ngay_ket_thuc_hoc) >= mdlCommon.MyGetByTimeInt(sk.Ngay_bat_dau_hoc)))).ToList
         If lstFind.Count > 0 Then
             Return True
         Else
@@ -367,7 +369,7 @@ Partial Public Class frmXepLichThuCong_New_List
         If sk.ID_lops.Count = 0 Then Return Nothing
         For li As Integer = 0 To sk.ID_lops.Count - 1
             'Check theo ds lop lai, neu trung tuan va > thi ra cac su kien con lai
-            Dim lstFind = mListSuKien.Where(Function(x) x.ID <> sk.ID And x.ID_lops.Contains(sk.ID_lops(li)) And x.Thu >= 0 And x.Tiet >= 0 And ((thu = x.Thu And tiet >= x.Tiet And tiet <= x.Tiet + x.So_tiet - 1) Or (mdlCommon.MyGetByTimeInt(x.Ngay_bat_dau_hoc) <= mdlCommon.MyGetByTimeInt(sk.Ngay_ket_thuc_hoc) And mdlCommon.MyGetByTimeInt(x.Ngay_ket_thuc_hoc) >= mdlCommon.MyGetByTimeInt(sk.Ngay_bat_dau_hoc)))).ToList
+            Dim lstFind = mListSuKien.Where(Function(x) x.ID <> sk.ID And x.ID_lops.Contains(sk.ID_lops(li)) And x.Thu >= 0 And x.Tiet >= 0 And ((thu = x.Thu And tiet >= x.Tiet And tiet <= x.Tiet + x.So_tiet - 1) And (mdlCommon.MyGetByTimeInt(x.Ngay_bat_dau_hoc) <= mdlCommon.MyGetByTimeInt(sk.Ngay_ket_thuc_hoc) And mdlCommon.MyGetByTimeInt(x.Ngay_ket_thuc_hoc) >= mdlCommon.MyGetByTimeInt(sk.Ngay_bat_dau_hoc)))).ToList
             If lstFind.Count > 0 Then Return True
         Next
 
@@ -378,7 +380,7 @@ Partial Public Class frmXepLichThuCong_New_List
         ' for a non-numeric room.
         If (sk.ID_phong = 0) Then Return False
         'Check theo ds lop lai, neu trung tuan va > thi ra cac su kien con lai
-        Dim lstFind = mListSuKien.Where(Function(x) x.ID <> sk.ID And x.Thu >= 0 And x.Tiet >= 0 And x.ID_phong = sk.ID_phong And ((thu = x.Thu And tiet >= x.Tiet And tiet <= x.Tiet + x.So_tiet - 1) Or (x.Tu_tuan <= sk.Den_tuan And x.Den_tuan >= sk.Tu_tuan))).ToList
+        Dim lstFind = mListSuKien.Where(Function(x) x.ID <> sk.ID And x.Thu >= 0 And x.Tiet >= 0 And x.ID_phong = sk.ID_phong And ((thu = x.Thu And tiet >= x.Tiet And tiet <= x.Tiet + x.So_tiet - 1) And (x.Tu_tuan <= sk.Den_tuan And x.Den_tuan >= sk.Tu_tuan))).ToList
 
         If lstFind.Count > 0 Then
             Return True
@@ -432,7 +434,7 @@ Partial Public Class frmXepLichThuCong_New_List
                 ' Non-numeric room or week values fall back to 0. A room of 0 skips the room
                 ' schedule.
                 Dim ID_phong As Integer = IIf(IsNumeric(grvSuKien.GetFocusedDataRow()("ID_phong")), grvSuKien.GetFocusedDataRow()("ID_phong"), 0)
-                Dim ID_cb As String = IIf(IsNumeric(grvSuKien.GetFocusedDataRow()("ID_cb")), grvSuKien.GetFocusedDataRow()("ID_cb"), 0)
+                Dim ID_cb As String = IIf(String.IsNullOrEmpty(grvSuKien.GetFocusedDataRow()("ID_cb").ToString), 0, grvSuKien.GetFocusedDataRow()("ID_cb"))
                 ' The weeks are read before the schedule loads because LoadLichPhongHoc uses
                 ' them in by-session mode.
                 mTu_tuan = IIf(IsNumeric(grvSuKien.GetFocusedDataRow()("Tu_tuan")), grvSuKien.GetFocusedDataRow()("Tu_tuan"), 0)
@@ -446,6 +448,8 @@ Partial Public Class frmXepLichThuCong_New_List
             ' On failure the timetable grid is cleared, and the Finally block always closes
             ' the wait form.
             grcTKB.DataSource = Nothing
+            ' A group row has no data row: focusing it is no failure and shows no message.
+            If grvSuKien.GetFocusedDataRow() IsNot Nothing Then Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
