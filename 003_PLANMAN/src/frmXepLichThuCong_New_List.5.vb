@@ -187,6 +187,10 @@ Partial Public Class frmXepLichThuCong_New_List
                                 End If
                             End If
                         End If
+                    Else
+                        If String.Empty <> ttTKB.GetToolTip(grcTKB) Then
+                            ttTKB.SetToolTip(grcTKB, String.Empty)
+                        End If
                     End If
                 End If
             End If
