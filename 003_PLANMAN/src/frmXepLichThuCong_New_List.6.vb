@@ -18,11 +18,14 @@ Partial Public Class frmXepLichThuCong_New_List
     ''' and period, and a room or lecturer row is assigned to the session shown in the cell.
     ''' </summary>
     Private Sub grcDanhSach_DragDrop(sender As Object, e As DragEventArgs) Handles grcTKB.DragDrop
-        ' While the schedule is locked, every drop onto this grid returns here, before any of the
-        ' session, room or lecturer branches.
+        ' While the schedule is locked, every drop onto this grid but a lecturer's returns here,
+        ' before any of the session, room or lecturer branches.
         If Locked Then
-            Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-            Exit Sub
+            Dim drLocked As DataRow = TryCast(e.Data.GetData(GetType(DataRow)), DataRow)
+            If drLocked Is Nothing OrElse drLocked.Table.TableName.ToLower <> "dtgiaovien" Then
+                Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
         End If
         If e.Data.GetDataPresent(GetType(DataRow)) Then
             'Lay dong dangoi
@@ -60,6 +63,7 @@ Partial Public Class frmXepLichThuCong_New_List
                     End If
                     ' Rê dữ liệu vào trường dữ liệu cần xếp lịch
                     Dim mGridHitInfo As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo = grvTKB.CalcHitInfo(grcSender.PointToClient(New System.Drawing.Point(e.X, e.Y)))
+                    If mGridHitInfo.Column Is Nothing Then Exit Sub
                     Dim name_col_hitInfor As String = mGridHitInfo.Column.FieldName.ToString
                     ' Day columns are named "Thu_<n>", optionally with "_show", so "Thu_3_show"
                     ' leaves "3". Any other column leaves a non-numeric name and the drop is
@@ -173,8 +177,15 @@ Partial Public Class frmXepLichThuCong_New_List
                 If mDatarowSender.Table IsNot mDatatableSender Then
                     ' Rows from dtPhongHoc and from dtPhongHocMotPhong are handled the same way.
                     If mDatarowSender.Table.TableName.ToLower = "dtphonghoc" Or mDatarowSender.Table.TableName.ToLower = "dtphonghocmotphong" Then
+                        ' Kiem tra quyen cua user
+                        If mQuyen.Sua = False Then
+                            Dim message As String = "Bạn chưa được phân quyền để thực hiện thao tác này"
+                            Thongbao(message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                            Exit Sub
+                        End If
 
                         Dim mGridHitInfo As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo = grvTKB.CalcHitInfo(grcSender.PointToClient(New System.Drawing.Point(e.X, e.Y)))
+                        If mGridHitInfo.Column Is Nothing Then Exit Sub
                         Dim name_col_hitInfor As String = mGridHitInfo.Column.FieldName.ToString
                         name_col_hitInfor = name_col_hitInfor.Replace("Thu_", "").Replace("_show", "") ' lay thu
 
@@ -196,7 +207,7 @@ Partial Public Class frmXepLichThuCong_New_List
                         ' "#12" becomes 12.
                         Dim mID_su_kien As Integer = val_Tiet_highlight.Replace("#", String.Empty)
                         Dim mSuKien As Su_kienModel = mListSuKien.Where(Function(p) p.ID_lop_tc = mID_lop_tinchi AndAlso p.ID = mID_su_kien).FirstOrDefault
-                        Dim mConst As Su_kienModel = mSuKien.Copy
+                        Dim mConst As Su_kienModel = If(IsNothing(mSuKien), Nothing, mSuKien.Copy)
                         If Not IsNothing(mSuKien) Then
                             If Not mSuKien.Locked Then
                                 ' Kiểm tra trùng lịch phòng
@@ -227,8 +238,15 @@ Partial Public Class frmXepLichThuCong_New_List
             If mDatarowSender IsNot Nothing AndAlso mDatatableSender IsNot Nothing Then
                 If mDatarowSender.Table IsNot mDatatableSender Then
                     If mDatarowSender.Table.TableName.ToLower = "dtgiaovien" Then
+                        ' Kiem tra quyen cua user
+                        If mQuyen.Sua = False Then
+                            Dim message As String = "Bạn chưa được phân quyền để thực hiện thao tác này"
+                            Thongbao(message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                            Exit Sub
+                        End If
                         ' Giáo viên
                         Dim mGridHitInfo As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo = grvTKB.CalcHitInfo(grcSender.PointToClient(New System.Drawing.Point(e.X, e.Y)))
+                        If mGridHitInfo.Column Is Nothing Then Exit Sub
                         Dim name_col_hitInfor As String = mGridHitInfo.Column.FieldName.ToString
                         name_col_hitInfor = name_col_hitInfor.Replace("Thu_", "").Replace("_show", "") ' lay thu
 
@@ -242,10 +260,10 @@ Partial Public Class frmXepLichThuCong_New_List
                         Dim mID_lop_tinchi As Integer = IIf(IsNumeric(grvSuKien.GetFocusedDataRow("ID_lop_tc")), grvSuKien.GetFocusedDataRow("ID_lop_tc"), -1)
                         Dim mID_su_kien As Integer = val_Tiet_highlight.Replace("#", String.Empty)
                         Dim mSuKien As Su_kienModel = mListSuKien.Where(Function(p) p.ID_lop_tc = mID_lop_tinchi AndAlso p.ID = mID_su_kien).FirstOrDefault
-                        Dim mConst As Su_kienModel = mSuKien.Copy
+                        Dim mConst As Su_kienModel = If(IsNothing(mSuKien), Nothing, mSuKien.Copy)
                         If Not IsNothing(mSuKien) Then
                             If Not mSuKien.Locked Then
-                                Dim mID_cb As Integer = mSuKien.ID_cb
+                                Dim mID_cb As String = mSuKien.ID_cb
                                 ' Kiểm tra trùng lịch giáo viên
                                 If Not isTrungLichGiaoVienMessage(mSuKien, mDatarowSender("ID_cb"), name_col_hitInfor, Tiet, mTu_tuan, mDen_tuan) = String.Empty Then
                                     If DialogResult.No = MessageBox.Show(isTrungLichGiaoVienMessage(mSuKien, mDatarowSender("ID_cb"), name_col_hitInfor, Tiet, mTu_tuan, mDen_tuan) + ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
