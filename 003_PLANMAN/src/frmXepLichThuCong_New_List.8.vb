@@ -29,9 +29,9 @@ Partial Public Class frmXepLichThuCong_New_List
             Dim suKienGoc = mListSuKien.FirstOrDefault(Function(x) x.ID = mID)
             Dim lstSK = mListSuKien.Where(Function(x) x.ID_lop_tc = suKienGoc.ID_lop_tc).ToList
             Dim skNew As Su_kienModel = suKienGoc.Copy()
-            ' The new session number equals the number of existing sessions of the class. For
-            ' example, 3 existing sessions give Buoi_so 3.
-            skNew.Buoi_so = lstSK.Count
+            ' The new session number follows the number of existing sessions of the class. For
+            ' example, 3 existing sessions give Buoi_so 4.
+            skNew.Buoi_so = lstSK.Count + 1
             ' The new session starts unplaced: day and period -1, not arranged. Period counting
             ' skips it until both are set.
             skNew.Thu = -1
@@ -204,7 +204,8 @@ Partial Public Class frmXepLichThuCong_New_List
 
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo",
+                Drawing.ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -225,13 +226,16 @@ Partial Public Class frmXepLichThuCong_New_List
             ' to week 5 gives 3 * 4 = 12.
             total = total + item.So_tiet * (item.Den_tuan - item.Tu_tuan + 1)
 
+            Dim tuanDaTru As New List(Of String)
             For Each rowBND As DataRow In mdtLichBanNgayNghi.Rows
                 If IsNumeric(rowBND("Tu_tuan").ToString()) = False Then Continue For
                 If IsNumeric(rowBND("Den_tuan").ToString()) = False Then Continue For
                 ' A holiday row counts when its day list contains the session's day and its week
-                ' range overlaps the session's. It subtracts So_tiet once per matching row, not
-                ' once per overlapping week.
-                If (rowBND("Thus").ToString().Split(",").Contains(item.Thu) And rowBND("Tu_tuan") <= item.Den_tuan And rowBND("Den_tuan") >= item.Tu_tuan) Then
+                ' range overlaps the session's. It subtracts So_tiet once per blocked week, so a
+                ' day covered by two holiday rows counts once.
+                If (rowBND("Thus").ToString().Split(",").Contains(item.Thu) And rowBND("Tu_tuan") <= item.Den_tuan And rowBND("Den_tuan") >= item.Tu_tuan) _
+                    And Not tuanDaTru.Contains(rowBND("Tu_tuan").ToString) Then
+                    tuanDaTru.Add(rowBND("Tu_tuan").ToString)
                     used += item.So_tiet
                 End If
             Next
@@ -263,10 +267,13 @@ Partial Public Class frmXepLichThuCong_New_List
 
             total = total + item.So_tiet * (item.Den_tuan - item.Tu_tuan + 1)
 
+            Dim tuanDaTru As New List(Of String)
             For Each rowBND As DataRow In mdtLichBanNgayNghi.Rows
                 If IsNumeric(rowBND("Tu_tuan").ToString()) = False Then Continue For
                 If IsNumeric(rowBND("Den_tuan").ToString()) = False Then Continue For
-                If (rowBND("Thus").ToString().Split(",").Contains(item.Thu) And rowBND("Tu_tuan") <= item.Den_tuan And rowBND("Den_tuan") >= item.Tu_tuan) Then
+                If (rowBND("Thus").ToString().Split(",").Contains(item.Thu) And rowBND("Tu_tuan") <= item.Den_tuan And rowBND("Den_tuan") >= item.Tu_tuan) _
+                    And Not tuanDaTru.Contains(rowBND("Tu_tuan").ToString) Then
+                    tuanDaTru.Add(rowBND("Tu_tuan").ToString)
                     used += item.So_tiet
                 End If
             Next
@@ -371,6 +378,8 @@ Partial Public Class frmXepLichThuCong_New_List
             mID_lops = CType(sender, BaseEdit).EditValue
             LoadLopTinChi()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo",
+                Drawing.ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
