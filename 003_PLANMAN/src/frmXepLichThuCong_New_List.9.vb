@@ -76,10 +76,10 @@ Partial Public Class frmXepLichThuCong_New_List
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Try
-            ' Export errors are swallowed and the user sees nothing.
+            ' Export errors are shown to the user as a message.
             ExportToExcel(grcLichDaoTao)
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -100,9 +100,9 @@ Partial Public Class frmXepLichThuCong_New_List
             Dim frm As New lorlaVia_SaoChepSuKienLopTinChi(Ky_dang_ky)
             frm.ShowDialog()
             ' The copy dialog reports success through Tag. A new ThoiKhoaBieu_OISP is then built
-            ' and both lists are refetched before any grid is reloaded. If Tag is unset, ToString
-            ' throws and the empty Catch skips the reload.
-            If frm.Tag.ToString.ToLower = "true" Then
+            ' and both lists are refetched before any grid is reloaded. If Tag is unset, nothing
+            ' reloads.
+            If frm.Tag IsNot Nothing AndAlso frm.Tag.ToString.ToLower = "true" Then
                 mbllThoiKhoaBieu = New ThoiKhoaBieu_OISP(Ky_dang_ky, Tuan_bat_dau_ky, Tuan_ket_thuc_ky, Tuan_thu, True)
                 mListLopTinChi = mbllThoiKhoaBieu.bllLopTinChi.GetListLopTinChi()
                 mListSuKien = mbllThoiKhoaBieu.GetListSuKien()
@@ -111,7 +111,7 @@ Partial Public Class frmXepLichThuCong_New_List
                 LoadLichPhongHoc(GetTuanThuByID_kh(CInt(cmbTuanHienTai.SelectedValue)), 0)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -327,9 +327,9 @@ Partial Public Class frmXepLichThuCong_New_List
 
                     If IsNumeric(trave) Then
                         Dim tuan As Integer = CInt(trave)
-                        ' The entered week must lie in the range Tu_tuan..Den_tuan, inclusive at
-                        ' both ends.
-                        If tuan >= Tu_tuan AndAlso tuan <= Den_tuan Then
+                        ' The entered week must be at least Tu_tuan and less than Den_tuan, so
+                        ' the second part keeps at least one week.
+                        If tuan >= Tu_tuan AndAlso tuan < Den_tuan Then
                             'let sua
                             Dim sukien As Su_kienModel
                             ' The session that gets truncated is the one whose ID equals mID, not
@@ -391,7 +391,7 @@ Partial Public Class frmXepLichThuCong_New_List
 
 
                         Else
-                            Thongbao("Tuần nhập phải lớn hơn hoặc bằng tuần bắt đầu và nhỏ hơn hoặc bằng tuần kết thúc", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
+                            Thongbao("Tuần nhập phải lớn hơn hoặc bằng tuần bắt đầu và nhỏ hơn tuần kết thúc", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                             Exit Sub
                         End If
                     Else
@@ -402,7 +402,7 @@ Partial Public Class frmXepLichThuCong_New_List
 
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -427,7 +427,7 @@ Partial Public Class frmXepLichThuCong_New_List
                 Dim listSuKien_follow As List(Of Su_kienModel) = mListSuKien.Where(Function(x) x.ID_lop_tc = sukien.ID_lop_tc).ToList()
 
                 Dim mSuKien_Add As Su_kienModel = sukien.Copy()
-                mSuKien_Add.Buoi_so = listSuKien_follow.Count
+                mSuKien_Add.Buoi_so = listSuKien_follow.Count + 1
 
                 'UPDATE: EDIT THU, TIET, PHONG HOC, CB
                 mSuKien_Add.Thu = -1
@@ -449,7 +449,7 @@ Partial Public Class frmXepLichThuCong_New_List
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
