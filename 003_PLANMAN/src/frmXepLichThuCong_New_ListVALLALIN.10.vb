@@ -14,7 +14,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                 frm.ShowDialog()
                 ' The copy dialog reports success through its Tag holding "true". Only then is the
                 ' timetable object rebuilt and reloaded.
-                If frm.Tag.ToString.ToLower = "true" Then
+                If frm.Tag IsNot Nothing AndAlso frm.Tag.ToString.ToLower = "true" Then
                     ' A fresh object reloads classes and sessions so the grids show the copied
                     ' data. Classes and sessions must be refreshed before the teacher and room
                     ' schedules are redrawn.
@@ -29,7 +29,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             End If
 
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -242,10 +242,10 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                             ' "5.5" becomes 6 and "4.5" becomes 4.
                             If IsNumeric(strTuan_cat) Then
                                 Dim tuan_cat As Integer = CInt(strTuan_cat)
-                                ' The cut week must lie within the session's own range, both ends
-                                ' included. For weeks 3 to 10 cut at 6, the original keeps 3 to 6
+                                ' The cut week must lie within the session's own range, from its
+                                ' first week up to but not including its last. For weeks 3 to 10 cut at 6, the original keeps 3 to 6
                                 ' and the new session gets 7 to 10.
-                                If tuan_cat >= tuan_bat_dau AndAlso tuan_cat <= tuan_ket_thuc Then
+                                If tuan_cat >= tuan_bat_dau AndAlso tuan_cat < tuan_ket_thuc Then
                                     Dim sukien As Su_kienModel = mListSuKien.Where(Function(x) x.ID = mID).FirstOrDefault
                                     ' The original session is shortened and saved before the new
                                     ' one is built. The copy therefore starts from the already
@@ -286,7 +286,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                                     LoadLopTinChi()
                                     LoadLich()
                                 Else
-                                    mdlMsg.Thongbao("Tuần nhập phải lớn hơn hoặc bằng tuần bắt đầu và nhỏ hơn hoặc bằng tuần kết thúc", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                                    mdlMsg.Thongbao("Tuần nhập phải lớn hơn hoặc bằng tuần bắt đầu và nhỏ hơn tuần kết thúc", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                                 End If
                             Else
                                 mdlMsg.Thongbao("Tuần phải là số", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -298,7 +298,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             End If
 
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -317,9 +317,9 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                     Dim listSukienTheoLop As List(Of Su_kienModel) = mListSuKien.Where(Function(x) (x.ID_lop_tc = sukien.ID_lop_tc)).ToList()
                     'sự kiện mới
                     Dim sukienNew As Su_kienModel = sukien.Copy()
-                    ' Unlike a split, no +1 is added here, so a class with 3 sessions gives the
-                    ' new one number 3.
-                    sukienNew.Buoi_so = listSukienTheoLop.Count()
+                    ' As with a split, a class with 3 sessions gives the
+                    ' new one number 4.
+                    sukienNew.Buoi_so = listSukienTheoLop.Count() + 1
                     ' A day and period of -1 with isXep False mark the new session as not yet
                     ' placed on the timetable.
                     sukienNew.Thu = -1
@@ -340,7 +340,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             End If
 
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
