@@ -14,7 +14,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             Dim findSK As Su_kienModel = mListSuKien.Where(Function(p) p.ID = ID_lop_tc).FirstOrDefault
             If Not IsNothing(findSK) Then
 
-                Dim frm As New lorlaVia_KiemTraLichTrongTheoLopTinChi(findSK, mHoc_ky, mNam_hoc)
+                Using frm As New lorlaVia_KiemTraLichTrongTheoLopTinChi(findSK, mHoc_ky, mNam_hoc)
                 frm.ShowDialog()
                 ' A Tag of 1 means the dialog returned sessions to add.
                 If frm.Tag = 1 Then
@@ -38,9 +38,11 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                         LoadLich()
                     End If
                 End If
+                End Using
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -121,6 +123,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                 MessageBox.Show("Bạn chưa chọn sự kiện nào!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -159,6 +162,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                 MessageBox.Show("Bạn chưa chọn sự kiện nào!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -188,7 +192,11 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                         ' reloaded to copy its sheet.
                         Dim tempTemplate As String = Application.StartupPath + "\temp" + DateTime.Now.ToString("ddMMyyyyHHmm") + ".xlsx"
                         grcSuKien.ExportToXlsx(tempTemplate)
-                        wb.LoadFromFile(tempTemplate)
+                        Try
+                            wb.LoadFromFile(tempTemplate)
+                        Finally
+                            System.IO.File.Delete(tempTemplate)
+                        End Try
                         Dim sheetTemp As Spire.Xls.Worksheet = wb.Worksheets(0)
                         sheetTemp.Name = "Giao diện xem"
                         ' AddCopy lets wb be reloaded for the next sheet without touching wbBig.
@@ -257,6 +265,8 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             wbBig.SaveToFile(saveFile.FileName, CType(6, Spire.Xls.ExcelVersion))
             System.Diagnostics.Process.Start(saveFile.FileName)
         Catch ex As Exception
+            SplashScreenManager.CloseForm(False)
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         Finally
             ' Closed in Finally so a failed export does not leave the wait form open.
@@ -343,13 +353,13 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                             If row("Ma_cb").ToString() <> "" Then
                                 ' The first matching code wins. An unknown code leaves ID_cb at 0
                                 ' instead of stopping the row.
-                                FindCanBo = dataCanBo.Select("Convert(Ma_cb, 'System.String') = '" & row("Ma_cb") & "'")
+                                FindCanBo = dataCanBo.Select("Convert(Ma_cb, 'System.String') = '" & row("Ma_cb").ToString().Replace("'", "''") & "'")
                                 If FindCanBo.Count > 0 Then
                                     SuKien.ID_cb = FindCanBo(0)("ID_cb")
                                 End If
                             End If
                             If row("So_phong").ToString() <> "" Then
-                                FindPhongHoc = dataPhongHoc.Select("Convert(So_phong, 'System.String') = '" & row("So_phong") & "'")
+                                FindPhongHoc = dataPhongHoc.Select("Convert(So_phong, 'System.String') = '" & row("So_phong").ToString().Replace("'", "''") & "'")
                                 If FindPhongHoc.Count > 0 Then
                                     SuKien.ID_phong = FindPhongHoc(0)("ID_phong")
                                 End If
@@ -434,6 +444,8 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                 End If
             End If
         Catch ex As Exception
+            SplashScreenManager.CloseForm(False)
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         Finally
             SplashScreenManager.CloseForm(False)
