@@ -13,13 +13,13 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
 
     Private Sub btnKiemTraLopChuaXepLich_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnKiemTraLopChuaXepLich.ItemClick
         Try
-            ' Any error while building or showing the report is silently ignored, here and in the
+            ' Any error while building or showing the report is shown to the user, here and in the
             ' other check buttons.
             Dim frm As New lorlaVia_ThongKeLopChuaCoLich(mListSuKien, mListLopTinChi, mHoc_ky, mNam_hoc, Ky_dang_ky)
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -29,7 +29,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -39,13 +39,16 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
     Private Sub btnSaoChepSuKienLopTinChi_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnSaoChepSuKienLopTinChi.ItemClick
         Try
-            ' With no focused row this throws, and the empty Catch means no dialog opens.
+            If grvSuKien.GetFocusedDataRow Is Nothing Then
+                Thongbao("Vui lòng chọn một sự kiện", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
             Dim ID_lop_tc As Integer = grvSuKien.GetFocusedDataRow()("ID_lop_tc")
             Dim frm As New lorlaVia_SaoChepSuKienLopTinChi(Ky_dang_ky, CStr(ID_lop_tc))
             frm.StartPosition = FormStartPosition.CenterScreen
@@ -93,7 +96,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                 End If
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub btn_Undo_Click(sender As Object, e As EventArgs) Handles btn_Undo.Click
