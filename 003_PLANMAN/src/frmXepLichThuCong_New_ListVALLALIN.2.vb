@@ -278,6 +278,8 @@ WHERE YEAR(Tu_ngay) = " & CInt(mNam_hoc.Split("-"c)(0)) & " OR YEAR(Den_ngay) = 
             Next
             txtSo_phong.AutoCompleteCustomSource = mSourcePhongHoc
         Catch ex As Exception
+            SplashScreenManager.CloseForm(False)
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             ' The wait form closes even when a load step throws.
             SplashScreenManager.CloseForm(False)
@@ -382,6 +384,7 @@ WHERE YEAR(Tu_ngay) = " & CInt(mNam_hoc.Split("-"c)(0)) & " OR YEAR(Den_ngay) = 
                 LoadLopTinChi()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
