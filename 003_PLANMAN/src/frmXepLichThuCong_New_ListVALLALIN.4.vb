@@ -182,7 +182,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             colHo_ten.BestFit()
             colMa_cb.BestFit()
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
@@ -215,7 +215,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             mdtLichBanPhongHoc.TableName = "dtPhongHoc"
             grcPhongHoc.DataSource = mdtLichBanPhongHoc
             grvPhongHoc.ViewCaption = "LỊCH BẬN PHÒNG TỪ " & mTu_ngay.ToString("dd/MM/yyyy") & " - " & mDen_ngay.ToString("dd/MM/yyyy")
-            grvGiaoVien.BestFitColumns()
+            grvPhongHoc.BestFitColumns()
 
         End If
 
@@ -341,8 +341,8 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
         If sk.ID_cb.Length < 36 Then Return False
         Dim Tu_ngay As DateTime = GetTuNgay(Tu_nam, Tu_tuan)
         Dim Den_ngay As DateTime = GetDenNgay(Den_nam, Den_tuan)
-        If IsNothing(Tu_ngay) Then Return False
-        If IsNothing(Den_ngay) Then Return False
+        If Tu_ngay = DateTime.MinValue Then Return False
+        If Den_ngay = DateTime.MinValue Then Return False
         ' Two sessions clash when they share a teacher, a weekday, a period range and a date
         ' range. Example: periods 3-4 (tiet 3, So_tiet 2) and 4-6 overlap because 3 <= 6 and 4 >=
         ' 4. Excluding sk.ID means the session never clashes with its own current slot.
