@@ -18,9 +18,9 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                 SplashScreenManager.Default.SetWaitFormDescription("Đang khởi tạo dữ liệu...")
                 mID = grvSuKien.GetFocusedDataRow()("ID")
                 mID_lop_tc = grvSuKien.GetFocusedDataRow()("ID_lop_tc")
-                ' A missing or non-numeric room or teacher id falls back to 0.
+                ' A missing or non-numeric room id, or a missing teacher id, falls back to 0.
                 Dim mID_phong As Integer = IIf(IsNumeric(grvSuKien.GetFocusedDataRow()("ID_phong")), grvSuKien.GetFocusedDataRow()("ID_phong"), 0)
-                Dim mID_cb As String = IIf(IsNumeric(grvSuKien.GetFocusedDataRow()("ID_cb")), grvSuKien.GetFocusedDataRow()("ID_cb"), 0)
+                Dim mID_cb As String = IIf(String.IsNullOrEmpty(grvSuKien.GetFocusedDataRow()("ID_cb").ToString), 0, grvSuKien.GetFocusedDataRow()("ID_cb"))
                 ' A section without a week range takes the full span mMinWeek..mMaxWeek, and its
                 ' dates fall back to mMinDate..mMaxDate.
                 If IsNumeric(grvSuKien.GetFocusedDataRow()("Tu_tuan")) Then
@@ -53,6 +53,8 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             ' On any failure the timetable is cleared, so the previous section's schedule is not
             ' left showing.
             grcTKB.DataSource = Nothing
+            SplashScreenManager.CloseForm(False)
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             ' The wait form is closed in Finally so it never stays open after an error.
             SplashScreenManager.CloseForm(False)
@@ -183,6 +185,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
         Try
             Dim vHitInfo As GridHitInfo = view.CalcHitInfo(New Point(e.X, e.Y))
             If IsNothing(vHitInfo) Then Exit Sub
+            If IsNothing(vHitInfo.Column) AndAlso String.Empty <> ttTKB.GetToolTip(grcTKB) Then ttTKB.SetToolTip(grcTKB, String.Empty)
             If IsNothing(vHitInfo.Column) Then Exit Sub
             ' The tooltip explains the first flag found, in this order: teacher, room, period
             ' limit, holiday, scope. A cell with no flag clears the tip.
@@ -248,6 +251,8 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                         End If
                     End If
                 End If
+            Else
+                If String.Empty <> ttTKB.GetToolTip(grcTKB) Then ttTKB.SetToolTip(grcTKB, String.Empty)
             End If
         Catch ex As Exception
 
