@@ -25,10 +25,13 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
     ''' teacher branches are separate Ifs, so each one runs its own checks.
     ''' </summary>
     Private Sub grcDanhSach_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles grcTKB.DragDrop
-        ' While Locked, every drop is refused here, including room and teacher drops.
+        ' While Locked, every drop except a teacher drop is refused here, room drops included.
         If (Locked) Then
-            Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-            Return
+            Dim drLocked As DataRow = TryCast(e.Data.GetData(GetType(DataRow)), DataRow)
+            If drLocked Is Nothing OrElse drLocked.Table.TableName.ToLower <> "dtgiaovien" Then
+                Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Return
+            End If
         End If
         If e.Data.GetDataPresent(GetType(DataRow)) Then
             Dim dg As GridControl = TryCast(sender, GridControl)
@@ -56,6 +59,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                     ' Drop coordinates are screen-based, so they are converted to grid client
                     ' coordinates before the hit test.
                     Dim drTKB As GridHitInfo = grvTKB.CalcHitInfo(dg.PointToClient(New Point(e.X, e.Y)))
+                    If drTKB.Column Is Nothing Then Return
                     ' ngày trong tuần khi thả lên grid thời khóa biểu
                     Dim Thu = drTKB.Column.FieldName.ToString
                     ' "Thu_3" and "Thu_3_show" both give "3". A column without a number fails
@@ -131,7 +135,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
 
                         ' The copy is taken before Thu and Tiet change, so the change list records
                         ' where the event was.
-                        Dim SukienClone = sukienModel.Copy
+                        Dim SukienClone = sukienModel?.Copy
                         'kiểm tra trùng lịch phạm vi
 
                         If Not IsNothing(sukienModel) Then
@@ -183,8 +187,14 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                 'Xếp sự kiện trên grid phòng học 
             End If
             If (Not dtDrag Is Nothing) AndAlso (Not dtSource Is Nothing) AndAlso (dtDrag.Table IsNot dtSource) AndAlso (dtDrag.Table.TableName.ToLower = "dtphonghoc" Or dtDrag.Table.TableName.ToLower = "dtphonghocmotphong") Then
+                'kiểm tra quyền sửa sự kiện
+                If Not mQuyen.Sua Then
+                    Thongbao("Bạn chưa được phân quyền để thực hiện thao tác này", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    Return
+                End If
                 Dim drType1 As GridHitInfo = grvTKB.CalcHitInfo(
                                 dg.PointToClient(New Point(e.X, e.Y)))
+                If drType1.Column Is Nothing Then Return
 
                 'Lấy ngày trên grid TKB
                 Dim Thu1 = drType1.Column.FieldName.ToString
@@ -242,8 +252,14 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                 End If
             End If
             If (Not dtDrag Is Nothing) AndAlso (Not dtSource Is Nothing) AndAlso (dtDrag.Table IsNot dtSource) AndAlso (dtDrag.Table.TableName.ToLower = "dtgiaovien") Then
+                'kiểm tra quyền sửa sự kiện
+                If Not mQuyen.Sua Then
+                    Thongbao("Bạn chưa được phân quyền để thực hiện thao tác này", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    Return
+                End If
                 Dim drType2 As GridHitInfo = grvTKB.CalcHitInfo(
                                 dg.PointToClient(New Point(e.X, e.Y)))
+                If drType2.Column Is Nothing Then Return
 
                 'Lấy ngày trên grid TKB
                 Dim Thu1 = drType2.Column.FieldName.ToString
@@ -271,7 +287,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                 Else
                     If Not sukienModel.Locked Then
                         'cay kiem tra trung lich giao vien
-                        Dim id_cb_cu As Integer = CInt(sukienModel.ID_cb)
+                        Dim id_cb_cu As String = sukienModel.ID_cb
                         Dim message As String = isTrungLichGiaoVienMessage(sukienModel, dtDrag.Item("ID_cb"), Thu1, Tiet1, mTu_ngay, mDen_ngay)
                         If message <> String.Empty Then
                             Dim result As DialogResult = MessageBox.Show(isTrungLichGiaoVienMessage(sukienModel, CStr(dtDrag.Item("ID_cb")), CInt(Thu1), Tiet1, mTu_ngay, mDen_ngay) + ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
