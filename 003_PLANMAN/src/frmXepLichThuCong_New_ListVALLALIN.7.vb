@@ -111,7 +111,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                             loader = False
                             ' Dropping a week onto a start column changes only the start. Dropping
                             ' it onto an end column changes only the end.
-                            If "Tu_nam,Tu_tuan,Tu_ngay".Split(","c).Contains(hInfo.Column.FieldName) Then
+                            If hInfo.Column IsNot Nothing AndAlso "Tu_nam,Tu_tuan,Tu_ngay".Split(","c).Contains(hInfo.Column.FieldName) Then
                                 If mID > 0 Then
                                     Dim mSuKien3 = (From obj In mListSuKien Where obj.ID = mID).FirstOrDefault
                                     Dim mSuKienThayDoi3 As Su_kienModel = mSuKien3.Copy
@@ -135,7 +135,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                                         End If
                                     End If
                                 End If
-                            ElseIf "Den_nam,Den_tuan,Den_ngay".Split(","c).Contains(hInfo.Column.FieldName) Then
+                            ElseIf hInfo.Column IsNot Nothing AndAlso "Den_nam,Den_tuan,Den_ngay".Split(","c).Contains(hInfo.Column.FieldName) Then
                                 If mID > 0 Then
                                     Dim mSuKien3 = (From obj In mListSuKien Where obj.ID = mID).FirstOrDefault
                                     Dim mSuKienThayDoi3 As Su_kienModel = mSuKien3.Copy
@@ -250,6 +250,8 @@ done:
                 crdSuKien_FocusedRowChanged(Nothing, Nothing)
             End If
         Catch ex As Exception
+            loader = True
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
         End Try
     End Sub
@@ -336,8 +338,7 @@ done:
                             ByVal So_tiet As Integer) As String
 
         If Locked = True Then
-            Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-            Return ""
+            Return "Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học."
         End If
         Dim mSuKienThayDoi As Su_kienModel
 
@@ -357,6 +358,9 @@ done:
             Dim Old_Den_nam As Integer = mSuKien.Den_nam
             Dim Old_Tu_ngay As Date = mSuKien.Tu_ngay
             Dim Old_Den_ngay As Date = mSuKien.Den_ngay
+            Dim Old_Tu_tuan_trong_dot As Integer = mSuKien.Tu_tuan_trong_dot
+            Dim Old_Den_tuan_trong_dot As Integer = mSuKien.Den_tuan_trong_dot
+            Dim Old_So_tiet As Integer = mSuKien.So_tiet
 
             ' The new values are applied to the shared session first, because both clash checks
             ' read them from the session object.
@@ -383,7 +387,10 @@ done:
                 mSuKien.Den_nam = Old_Den_nam
                 mSuKien.Tu_ngay = Old_Tu_ngay
                 mSuKien.Den_ngay = Old_Den_ngay
-                Return "Giáo viên " & mSuKien.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & mSuKien.Den_tuan
+                mSuKien.Tu_tuan_trong_dot = Old_Tu_tuan_trong_dot
+                mSuKien.Den_tuan_trong_dot = Old_Den_tuan_trong_dot
+                mSuKien.So_tiet = Old_So_tiet
+                Return "Giáo viên " & mSuKien.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
             If isTrungLichPhongHoc(mSuKien, mSuKien.Thu, mSuKien.Tiet, mSuKien.Tu_ngay, mSuKien.Den_ngay) Then
                 mSuKien.Tu_tuan = Old_Tu_tuan
@@ -392,8 +399,11 @@ done:
                 mSuKien.Den_nam = Old_Den_nam
                 mSuKien.Tu_ngay = Old_Tu_ngay
                 mSuKien.Den_ngay = Old_Den_ngay
+                mSuKien.Tu_tuan_trong_dot = Old_Tu_tuan_trong_dot
+                mSuKien.Den_tuan_trong_dot = Old_Den_tuan_trong_dot
+                mSuKien.So_tiet = Old_So_tiet
 
-                Return "Phòng học " & mSuKien.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & mSuKien.Den_tuan
+                Return "Phòng học " & mSuKien.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
             ' The session is saved only after both clash checks pass.
             mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(mSuKien, mNam_hoc)
