@@ -145,7 +145,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                 End If
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -170,34 +170,38 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             ' When the years differ, weeks are counted as distinct week-start dates in
             ' mdtKeHoachTuan within [Tu_ngay, Den_ngay) rather than by subtracting week numbers.
             ' The end date is exclusive, and a repeated date counts once.
-            If sk.Tu_nam <> 0 And sk.Den_nam <> 0 And sk.Tu_nam <> sk.Den_nam Then
+            If sk1.Tu_nam <> 0 And sk1.Den_nam <> 0 And sk1.Tu_nam <> sk1.Den_nam Then
                 'lấy kế hoạch theo buổi, lấy domain này:
                 Dim ListTuanCuaSuKien As New List(Of Date)
                 For Each dr As DataRow In mdtKeHoachTuan.Rows
-                    If CDate(dr("Tu_ngay").ToString) >= sk.Tu_ngay And CDate(dr("Tu_ngay").ToString) < sk.Den_ngay Then
+                    If CDate(dr("Tu_ngay").ToString) >= sk1.Tu_ngay And CDate(dr("Tu_ngay").ToString) < sk1.Den_ngay Then
                         If Not ListTuanCuaSuKien.Contains(CDate(dr("Tu_ngay").ToString)) Then
                             ListTuanCuaSuKien.Add(CDate(dr("Tu_ngay").ToString))
                         End If
                     End If
                 Next
-                So_tiet_phai_xep += sk.So_tiet * ListTuanCuaSuKien.Count
+                So_tiet_phai_xep += sk1.So_tiet * ListTuanCuaSuKien.Count
             Else
                 ' Week numbers are inclusive. For example, Tu_tuan 3 and Den_tuan 10 give 8 weeks,
                 ' and with So_tiet 3 that adds 24.
-                So_tiet_phai_xep += sk.So_tiet * (sk.Den_tuan - sk.Tu_tuan + 1)
+                So_tiet_phai_xep += sk1.So_tiet * (sk1.Den_tuan - sk1.Tu_tuan + 1)
             End If
 
             'Trừ đi lịch nghỉ
             If Not IsNothing(mdtLichBanNgayNghi) Then
+                Dim tuanDaTru As New List(Of String)
                 For Each row As DataRow In mdtLichBanNgayNghi.Rows
                     If Not IsNumeric(row("Tu_tuan").ToString) Then Continue For
                     If Not IsNumeric(row("Den_tuan").ToString) Then Continue For
 
                     ' Thus is a comma-separated weekday list matched as text against Thu. Week
                     ' ranges match when they overlap at both ends inclusive. The lesson's full
-                    ' So_tiet is added once per matching holiday row, however many weeks overlap.
+                    ' So_tiet is added once per blocked week, so a day covered by two holiday
+                    ' rows counts once.
                     If row("Thus").ToString.Split(",").Contains(CStr(sk1.Thu)) And
-                        row("Tu_tuan") <= sk1.Den_tuan And row("Den_tuan") >= sk1.Tu_tuan Then
+                        row("Tu_tuan") <= sk1.Den_tuan And row("Den_tuan") >= sk1.Tu_tuan And
+                        Not tuanDaTru.Contains(row("Tu_tuan").ToString) Then
+                        tuanDaTru.Add(row("Tu_tuan").ToString)
                         So_tiet_da_xep += sk1.So_tiet
                     End If
                 Next
@@ -382,6 +386,7 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
         Try
             mdlCommon.ExportToExcel(grcLichDaoTao)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
