@@ -233,9 +233,10 @@ WHERE YEAR(Tu_ngay) = " & CInt(Val(mNam_hoc.Split("-")(0))) & " OR YEAR(Den_ngay
 
             LoadLopTinChi()
             ' This is reached only when every earlier step succeeded. An exception skips the rest
-            ' of loading and shows no message.
+            ' of loading and shows the error message.
             loader = True
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             ' The wait form closes here in Finally, so it goes away even when loading throws.
             SplashScreenManager.CloseWaitForm()
