@@ -12,7 +12,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
 
 
     ''' <summary>
-    ''' Failures are swallowed and the screen only reloads after a successful save. The wait form is
+    ''' Failures are reported and the screen only reloads after a successful save. The wait form is
     ''' closed on both paths.
     ''' </summary>
     Private Sub btnLuu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLuu.Click
@@ -22,7 +22,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
             bllTKB.SaveChanges(cmbNamHoc.Text.Trim)
             ReloadSource()
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
@@ -165,7 +165,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
             Dim rpt As New rptLichMoPhong(dt, 0, 5, 0, 15)
             Dim FileName = ""
             ' Tries temp0.xls to temp20.xls in turn. A file still open elsewhere makes the export
-            ' throw, and the next name is tried. If all 21 fail, nothing is shown.
+            ' throw, and the next name is tried. If all 21 fail, the last error is shown.
             For i As Integer = 0 To 20
                 FileName = Application.StartupPath & "\temp" & i.ToString & ".xls"
                 Try
@@ -173,11 +173,11 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                     System.Diagnostics.Process.Start(FileName)
                     Exit For
                 Catch ex As Exception
-
+                    If i = 20 Then Throw
                 End Try
             Next
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -410,7 +410,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
             End If
 
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub CheckLock(ByVal tKy_dang_ky As Integer)
@@ -455,7 +455,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
             ' Reloads so that CheckLock updates the menu caption for the new state.
             btnReload_Click(Nothing, Nothing)
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
