@@ -137,7 +137,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
             Next
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -319,10 +319,10 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                             If dataNgayThu("Ky_hieu") = "441147" Then
                                 dataNgayThu("Ky_hieu") = "441147"
                             End If
-                            ' Rows that share section, subject code, day, room, length and start
-                            ' period are merged into one output row. All values are compared as
-                            ' text.
-                            Dim RowArrFilter As DataRow() = dtTKB.Select("Ten_lop_hp = '" & dataNgayThu("Ten_lop_hp") & "' AND Ky_hieu = '" & dataNgayThu("Ky_hieu") & "' AND Thu = '" & dataNgayThu("Thu") & "' AND So_phong = '" & dataNgayThu("So_phong") & "' AND So_tiet = '" & dataNgayThu("So_tiet") & "' AND Tiet = '" & dataNgayThu("Tiet") & "'")
+                            ' Rows that share section, subject code, day, room, length, start
+                            ' period and lecturer are merged into one output row. All values are
+                            ' compared as text.
+                            Dim RowArrFilter As DataRow() = dtTKB.Select("Ten_lop_hp = '" & dataNgayThu("Ten_lop_hp").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & dataNgayThu("Ky_hieu").ToString.Replace("'", "''") & "' AND Thu = '" & dataNgayThu("Thu") & "' AND So_phong = '" & dataNgayThu("So_phong").ToString.Replace("'", "''") & "' AND So_tiet = '" & dataNgayThu("So_tiet") & "' AND Tiet = '" & dataNgayThu("Tiet") & "' AND Ma_cb = '" & dataNgayThu("Ma_cb").ToString().Replace("'", "''") & "'")
                             If RowArrFilter.Length > 0 Then
                                 ' Copies are passed so that changes made while building one row's
                                 ' lists do not carry over to the next row.
