@@ -157,7 +157,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                     Dim msg As String = "Nhập 1 để cho phép che đi lịch nghỉ lễ" + vbNewLine +
                                     "Nhập 0 để không che đi lịch nghỉ lễ"
                     ' Cancelling or entering non-numeric text makes CInt throw, and the outer
-                    ' Catch ends the click silently. Only 1 masks holidays; any other number
+                    ' Catch ends the click with a message. Only 1 masks holidays; any other number
                     ' prints every week.
                     Dim Type As Integer = CInt(InputBox(msg, "Xác nhận", 1))
                     Dim dtGiaoVien As DataTable = frmChonGiaoVien.Tag
@@ -255,10 +255,10 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                             dt.Columns.Add("Tuans")
                             For Each r As DataRow In dt.Rows
 
-                                Dim ar As DataRow() = dt2.Select("Ten_lop_hp = '" & r("Ten_lop_hp") & "' AND Ky_hieu = '" & r("Ky_hieu") & "' AND Thu = '" & r("Thu") & "' AND So_phong = '" & r("So_phong").ToString() & "' AND So_tiet = '" & r("So_tiet") & "' AND Tiet = '" & r("Tiet") & "'")
+                                Dim ar As DataRow() = dt2.Select("Ten_lop_hp = '" & r("Ten_lop_hp").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & r("Ky_hieu").ToString.Replace("'", "''") & "' AND Thu = '" & r("Thu") & "' AND So_phong = '" & r("So_phong").ToString.Replace("'", "''") & "' AND So_tiet = '" & r("So_tiet") & "' AND Tiet = '" & r("Tiet") & "'")
 
                                 ' Any number of matching events fills the row. The daily print
-                                ' below requires exactly one.
+                                ' below does the same.
                                 If ar.Length > 0 Then
                                     ' Each call gets a fresh Copy because the Get functions
                                     ' overwrite SYS in the table they receive. Reusing one table
@@ -304,6 +304,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                 Thongbao("Chưa chọn đợt", vbInformation, "Thông báo")
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, vbInformation, "Thông báo")
         End Try
 
     End Sub
@@ -336,10 +337,10 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                     dt2.Columns.Add("Tuans")
 
                     For Each dr As DataRow In dt2.Rows
-                        Dim ar As DataRow() = dt.Select("Ky_hieu = '" & dr("Ky_hieu") & "' AND Ten_lop = '" & dr("Ten_lop") & "' AND Ma_cb = '" & dr("Ma_cb") & "' AND Thu = '" & dr("Thu") & "' AND So_phong = '" & dr("So_phong") & "'")
-                        ' Only a unique match fills Tiets and Tuans. Zero or several matches leave
+                        Dim ar As DataRow() = dt.Select("Ky_hieu = '" & dr("Ky_hieu").ToString.Replace("'", "''") & "' AND Ten_lop = '" & dr("Ten_lop").ToString.Replace("'", "''") & "' AND Ma_cb = '" & dr("Ma_cb").ToString.Replace("'", "''") & "' AND Thu = '" & dr("Thu") & "' AND So_phong = '" & dr("So_phong").ToString.Replace("'", "''") & "'")
+                        ' Any number of matching events fills Tiets and Tuans. No match leaves
                         ' both columns empty.
-                        If ar.Length = 1 Then
+                        If ar.Length > 0 Then
                             Dim listTiets As String = GetListTiet(ar, dtNgayNghi.Copy)
                             Dim listTuans As String = GetListTuan(ar, dtTuan.Copy)
                             dr("Tiets") = listTiets
@@ -358,7 +359,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                 Thongbao("Chưa chọn đợt", vbInformation, "Thông báo")
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo")
         End Try
 
     End Sub
