@@ -81,7 +81,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                     For Each row As DataRow In dtData.Rows
                         ' Thu, Tiet and So_tiet were turned into text by the query, so they are
                         ' matched here as quoted strings.
-                        Dim stSelect As String = "Ten_lop_hp = '" & row.Item("Ten_lop_hp") & "' AND Ky_hieu = '" & row.Item("Ky_hieu") & "' AND Thu = '" & row.Item("Thu") & "' AND So_phong = '" & row.Item("So_phong").ToString & "' AND So_tiet = '" & row.Item("So_tiet") & "' AND Tiet = '" & row.Item("Tiet") & "'"
+                        Dim stSelect As String = "Ten_lop_hp = '" & row.Item("Ten_lop_hp").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & row.Item("Ky_hieu").ToString.Replace("'", "''") & "' AND Thu = '" & row.Item("Thu").ToString.Replace("'", "''") & "' AND So_phong = '" & row.Item("So_phong").ToString.Replace("'", "''") & "' AND So_tiet = '" & row.Item("So_tiet").ToString.Replace("'", "''") & "' AND Tiet = '" & row.Item("Tiet").ToString.Replace("'", "''") & "' AND Ma_cb = '" & row.Item("Ma_cb").ToString.Replace("'", "''") & "'"
                         Dim rowsSelect As DataRow() = dtThoiKhoadBieu.Select(stSelect)
                         If rowsSelect.Length > 0 Then
                             ' Each call gets its own copy, so it never receives the same dtHDG or
@@ -92,7 +92,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                     Next
                     ' The header uses the term's first week, so dt_tuan must have at least one
                     ' row. With none, an error is raised and reported by the Catch below.
-                    Dim rpt As New rptThoiKhoaBieuTheoLop(dtData, "HỌC KỲ: " & cmbHocKy.SelectedValue & " - NĂM HỌC: " & cmbNamHoc.Text, "Phòng: " & dt.Rows(i).Item("So_phong"), GetChuoi(dtHDG), GetChuoi(dt_tuan), "Tuần " & dt_tuan.Rows(0).Item("NAME") & " - ngày " & CDate(dt_tuan.Rows(0).Item("Tu_ngay")).ToString("dd/MM/yyyy"))
+                    Dim rpt As New rptThoiKhoaBieuTheoLop(dtData, "HỌC KỲ: " & cmbHocKy.SelectedValue & " - NĂM HỌC: " & cmbNamHoc.Text, "Phòng: " & dt.Rows(i).Item("So_phong"), GetChuoi(dtHDG), GetChuoi(dt_tuan), "Tuần " & dt_tuan.Rows(0).Item("VALUE") & " - ngày " & CDate(dt_tuan.Rows(0).Item("Tu_ngay")).ToString("dd/MM/yyyy"))
                     rpt.CreateDocument()
                     repXlsx.Pages.AddRange(rpt.Pages)
                 End If
@@ -109,12 +109,13 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
 
     Private Sub mnKiemTraLichBanPhong_Click(sender As Object, e As EventArgs) Handles mnKiemTraLichBanPhong.Click
         Try
-            ' An empty or non-numeric term or week makes CInt throw. The Catch swallows it, so no
-            ' window opens and no message is shown.
+            ' An empty or non-numeric term or week makes CInt throw. The Catch shows the message,
+            ' and no window opens.
             Dim frmPhong As New lorlaVia_LichPhongTheoTuanThu(CInt(cmbHocKy.Text), cmbNamHoc.Text, Ky_dang_ky, CInt(cmbTuanThu.SelectedValue))
             frmPhong.StartPosition = FormStartPosition.CenterScreen
             frmPhong.ShowDialog()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -130,6 +131,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
             frmThongKeTrung.StartPosition = FormStartPosition.CenterScreen
             frmThongKeTrung.ShowDialog()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
