@@ -88,19 +88,23 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                     For i As Integer = dtTKT.Rows.Count - 1 To 0 Step -1
                         Dim dr As DataRow = dtTKT.Rows(i)
                         If Not String.IsNullOrEmpty(dr("Thu")) Then
+                            Dim co_tuan As Boolean = False
+                            Dim co_thu As Boolean = False
                             For Each drv As DataRow In dtTuanChinh.Rows
                                 If dr("Tu_tuan") <= drv("Tuan_thu") And dr("Den_tuan") >= drv("Tuan_thu") Then
-                                    If Not drv("Thus").ToString.Split(",").Contains(dr("Thu")) Then
-                                        ' A session with a weekday is dropped as soon as one week
-                                        ' it spans lacks that weekday within the range. Sessions
-                                        ' with an empty Thu are always kept.
-                                        dtTKT.Rows.Remove(dtTKT.Rows(i))
-                                        ' The row is already removed, so the loop must stop before
-                                        ' it reads dr again.
+                                    co_tuan = True
+                                    If drv("Thus").ToString.Split(",").Contains(dr("Thu")) Then
+                                        ' A session with a weekday is kept when any week it spans
+                                        ' has that weekday within the range. Sessions with an
+                                        ' empty Thu are always kept.
+                                        co_thu = True
                                         Exit For
                                     End If
                                 End If
                             Next
+                            If co_tuan And Not co_thu Then
+                                dtTKT.Rows.Remove(dtTKT.Rows(i))
+                            End If
                         End If
 
                     Next
@@ -116,7 +120,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                         If dr("Ky_hieu") = "361162" Then
                             dr("Ky_hieu") = "361162"
                         End If
-                        Dim drv() As DataRow = dtTKT.Select("Ten_lop_hp = '" & dr("Ten_lop_hp") & "' AND Ky_hieu = '" & dr("Ky_hieu") & "' AND Thu = '" & dr("Thu") & "' AND So_phong = '" & dr("So_phong") & "' AND So_tiet = '" & dr("So_tiet") & "' AND Tiet = '" & dr("Tiet") & "'")
+                        Dim drv() As DataRow = dtTKT.Select("Ten_lop_hp = '" & dr("Ten_lop_hp").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & dr("Ky_hieu").ToString.Replace("'", "''") & "' AND Thu = '" & dr("Thu") & "' AND So_phong = '" & dr("So_phong").ToString.Replace("'", "''") & "' AND So_tiet = '" & dr("So_tiet") & "' AND Tiet = '" & dr("Tiet") & "' AND Ma_cb = '" & dr("Ma_cb").ToString().Replace("'", "''") & "'")
                         If drv.Length > 0 Then
                             ' Each helper call receives its own copy of the lookup table, so one
                             ' row's work cannot change the tables the next row sees.
@@ -192,7 +196,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                         dr("Trang_thai") = "Mã sinh viên không được trống"
                         Continue For
                     Else
-                        Dim dtFind() As DataRow = dtSV.Select("Ma_sv = '" & dr("Ma_sv").ToString.Trim() & "'")
+                        Dim dtFind() As DataRow = dtSV.Select("Ma_sv = '" & dr("Ma_sv").ToString.Trim().Replace("'", "''") & "'")
                         ' Zero or several matches leave the row unprocessed with the reason in
                         ' Trang_thai; only a unique match goes on.
                         If dtFind.Length = 0 Then
@@ -211,7 +215,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
                         dr("Trang_thai") = "Tên lớp học phần không được trống"
                         Continue For
                     Else
-                        Dim dtFind() As DataRow = dtLopTC.Select("Ten_lop_hp = '" & dr("Ten_lop_hp").ToString.Trim() & "'")
+                        Dim dtFind() As DataRow = dtLopTC.Select("Ten_lop_hp = '" & dr("Ten_lop_hp").ToString.Trim().Replace("'", "''") & "'")
                         If dtFind.Length = 0 Then
                             dr("Trang_thai") = "Lớp học phần không có trong hệ thống, kiểm tra lại dữ liệu sv đã phân lớp"
                             Continue For
