@@ -195,7 +195,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
 
     Private Sub btnLANNONIA_TkbLopHanhChinh_Click(sender As Object, e As EventArgs) Handles btnLANNONIA_TkbLopHanhChinh.Click
         Try
-            Dim frmNgay As New frmChon_TuNgayDenNgay()
+            Using frmNgay As New frmChon_TuNgayDenNgay()
             frmNgay.ShowDialog()
             ' Tag is read as the dialog's confirm flag. If it is not true, nothing is printed.
             If frmNgay.Tag Then
@@ -378,6 +378,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                 Dim rpt As New rptTKBTheoLopHanhChinh_LANNONIA(tbin)
                 PrintXtraReport(rpt)
             End If
+            End Using
         Catch ex As Exception
             Thongbao(ex.ToString, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
