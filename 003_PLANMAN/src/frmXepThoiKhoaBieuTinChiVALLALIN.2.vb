@@ -210,7 +210,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
             bllTKB.SaveChanges(cmbNamHoc.Text.Trim)
             ReloadSource()
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
@@ -376,7 +376,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
             Dim idx As Int32
             ' Tries temp0.xls through temp20.xls in the startup folder and stops at the first file
             ' that exports and opens. A failure, such as a file still held open, moves on to the
-            ' next name. If all 21 fail, nothing is shown.
+            ' next name. If all 21 fail, the last error is shown.
             For idx = 0 To 20
                 Dim file As String = Application.StartupPath & "\temp" & idx.ToString & ".xls"
                 Try
@@ -384,11 +384,13 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                     Process.Start(file)
                     Exit For
                 Catch ex As Exception
+                    If idx = 20 Then Throw
                 End Try
             Next
 
 
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
