@@ -99,7 +99,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                             If dr("Ky_hieu") = "441147" Then
                                 dr("Ky_hieu") = "441147"
                             End If
-                            Dim filterRows() As DataRow = dtDay.Select("Ten_lop_hp = '" & dr("Ten_lop_hp") & "' AND Ky_hieu = '" & dr("Ky_hieu") & "' AND Thu = '" & dr("Thu") & "' AND So_phong = '" & dr("So_phong") & "' AND So_tiet = '" & dr("So_tiet") & "' AND Tiet = '" & dr("Tiet") & "'")
+                            Dim filterRows() As DataRow = dtDay.Select("Ten_lop_hp = '" & dr("Ten_lop_hp").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & dr("Ky_hieu").ToString.Replace("'", "''") & "' AND Thu = '" & dr("Thu") & "' AND So_phong = '" & dr("So_phong").ToString.Replace("'", "''") & "' AND So_tiet = '" & dr("So_tiet") & "' AND Tiet = '" & dr("Tiet") & "' AND Ma_cb = '" & dr("Ma_cb").ToString().Replace("'", "''") & "'")
                             If filterRows.Length > 0 Then
                                 ' Each call gets a fresh copy because the helpers overwrite SYS.
                                 ' Reusing one table would carry marks from one row into the next.
