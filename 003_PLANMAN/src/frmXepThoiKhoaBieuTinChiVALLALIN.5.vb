@@ -31,10 +31,10 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                     dt2.Columns.Add("Tuans")
                     '''add tiết và tuần thụ vào datatable
                     For Each row As DataRow In dt2.Rows
-                        Dim rowDong() As DataRow = dt.Select("Ky_hieu = '" & row("Ky_hieu") & "' AND Ten_lop = '" & row("Ten_lop") & "' AND Ma_cb = '" & row("Ma_cb") & "' AND Thu = '" & row("Thu") & "' AND So_phong = '" & row("So_phong") & "'")
-                        ' Tiets and Tuans are filled only when exactly one source row matches. Any
-                        ' other count leaves both columns empty for that line.
-                        If rowDong.Length = 1 Then
+                        Dim rowDong() As DataRow = dt.Select("Ky_hieu = '" & row("Ky_hieu").ToString.Replace("'", "''") & "' AND Ten_lop = '" & row("Ten_lop").ToString.Replace("'", "''") & "' AND Ma_cb = '" & row("Ma_cb").ToString.Replace("'", "''") & "' AND Thu = '" & row("Thu") & "' AND So_phong = '" & row("So_phong").ToString.Replace("'", "''") & "'")
+                        ' Tiets and Tuans are filled when at least one source row matches. No
+                        ' match leaves both columns empty for that line.
+                        If rowDong.Length > 0 Then
                             ' Each call gets its own copy of the lookup tables, so dtTiet and
                             ' dtTuan stay unchanged across rows.
                             row("Tiets") = GetListTiet(rowDong, dtTiet.Copy)
@@ -51,7 +51,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                 Thongbao("Chưa chọn đợt", vbInformation, "Thông báo")
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo")
         End Try
     End Sub
 #Region "In theo phòng học"
@@ -93,7 +93,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                         dtMfg.Columns.Add("Tuans")
                         '''add tiết và tuần thụ vào datatable
                         For Each row As DataRow In dtMfg.Rows
-                            Dim rowDong() As DataRow = dtView.Select("Ten_lop_hp = '" & row("Ten_lop_hp") & "' AND Ky_hieu = '" & row("Ky_hieu") & "' AND Thu = '" & row("Thu") & "' AND So_phong = '" & row("So_phong").ToString & "' AND So_tiet = '" & row("So_tiet") & "' AND Tiet = '" & row("Tiet") & "'")
+                            Dim rowDong() As DataRow = dtView.Select("Ten_lop_hp = '" & row("Ten_lop_hp").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & row("Ky_hieu").ToString.Replace("'", "''") & "' AND Thu = '" & row("Thu") & "' AND So_phong = '" & row("So_phong").ToString.Replace("'", "''") & "' AND So_tiet = '" & row("So_tiet") & "' AND Tiet = '" & row("Tiet") & "' AND Ma_cb = '" & row("Ma_cb").ToString().Replace("'", "''") & "'")
                             If rowDong.Length > 0 Then
                                 row("Tiets") = GetListTiet(rowDong, dtTiet.Copy)
                                 row("Tuans") = GetListTuan(rowDong, dtTuan.Copy)
@@ -101,7 +101,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                         Next
                         ' Rows(0) is the first week of the term. If the term has no weeks this
                         ' throws, the catch shows the message, and nothing is printed.
-                        Dim rpt As New rptThoiKhoaBieuTheoLop(dtMfg, "HỌC KỲ: " & cmbHocKy.SelectedValue & " - NĂM HỌC: " & cmbNamHoc.Text, "Phòng: " & dt_Phong.Rows(i)("So_phong"), GetChuoi(dtTiet), GetChuoi(dtTuan), "Tuần " & dtTuan.Rows(0)("NAME") & " - ngày " & CDate(dtTuan.Rows(0)("Tu_ngay")).ToString("dd/MM/yyyy"))
+                        Dim rpt As New rptThoiKhoaBieuTheoLop(dtMfg, "HỌC KỲ: " & cmbHocKy.SelectedValue & " - NĂM HỌC: " & cmbNamHoc.Text, "Phòng: " & dt_Phong.Rows(i)("So_phong"), GetChuoi(dtTiet), GetChuoi(dtTuan), "Tuần " & dtTuan.Rows(0)("VALUE") & " - ngày " & CDate(dtTuan.Rows(0)("Tu_ngay")).ToString("dd/MM/yyyy"))
                         rpt.CreateDocument()
                         Collection.Pages.AddRange(rpt.Pages)
                     End If
@@ -175,7 +175,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                         dtMfg.Columns.Add("Tuans")
                         '''add tiết và tuần thụ vào datatable
                         For Each row As DataRow In dtMfg.Rows
-                            Dim rowDong() As DataRow = dtView.Select("Ten_lop_hp = '" & row("Ten_lop_hp") & "' AND Ky_hieu = '" & row("Ky_hieu") & "' AND Thu = '" & row("Thu") & "' AND So_phong = '" & row("So_phong").ToString & "' AND So_tiet = '" & row("So_tiet") & "' AND Tiet = '" & row("Tiet") & "'")
+                            Dim rowDong() As DataRow = dtView.Select("Ten_lop_hp = '" & row("Ten_lop_hp").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & row("Ky_hieu").ToString.Replace("'", "''") & "' AND Thu = '" & row("Thu") & "' AND So_phong = '" & row("So_phong").ToString.Replace("'", "''") & "' AND So_tiet = '" & row("So_tiet") & "' AND Tiet = '" & row("Tiet") & "'")
                             If rowDong.Length > 0 Then
                                 row("Tiets") = GetListTiet(rowDong, dtTiet.Copy)
                                 ' When n = 1, the week list is built with dtNgayNghi passed in;
@@ -195,8 +195,8 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                         Else
                             gv = "Giáo viên: "
                         End If
-                        ' Here the header shows the full week number (VALUE), while the room
-                        ' report uses NAME.
+                        ' Here the header shows the full week number (VALUE), as the room
+                        ' report does.
                         Dim rpt As New rptThoiKhoaBieuTheoLop(dtMfg, "HỌC KỲ: " & cmbHocKy.SelectedValue & " - NĂM HỌC: " & cmbNamHoc.Text, gv, GetChuoi(dtTiet), GetChuoi(dtTuan), "Tuần " & dtTuan.Rows(0)("VALUE") & " - ngày " & CDate(dtTuan.Rows(0)("Tu_ngay")).ToString("dd/MM/yyyy"))
                         rpt.CreateDocument()
                         Collection.Pages.AddRange(rpt.Pages)
@@ -218,13 +218,13 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
         ''get phong theo lich hoc trung
         Try
             Dim frm As lorlaVia_LichPhongTheoTuanThu
-            ' CInt fails on an empty or non-numeric term or week. The exception is caught, and the
-            ' check form does not open.
+            ' CInt fails on an empty or non-numeric term or week. The Catch shows the message, and
+            ' the check form does not open.
             frm = New lorlaVia_LichPhongTheoTuanThu(CInt(cmbHocKy.Text), cmbNamHoc.Text, mKy_dang_ky, GetTuanThu(CInt(cmbTuanThu.SelectedValue)))
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 #End Region
