@@ -24,7 +24,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
             kt.StartPosition = FormStartPosition.CenterScreen
             kt.ShowDialog()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -39,7 +39,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
             kt.StartPosition = FormStartPosition.CenterScreen
             kt.ShowDialog()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -174,23 +174,29 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
 
                     ' Walk backwards because rows are removed inside the loop, so removing row i
                     ' never shifts a row that is still to be checked. A session whose weekday
-                    ' falls outside the date range in any overlapping week it spans is dropped.
+                    ' falls outside the date range in every overlapping week it spans is dropped.
                     ' Sessions with an empty Thu are always kept.
                     For i = ds_ksc.Rows.Count - 1 To 0 Step -1
                         Dim r = ds_ksc.Rows(i)
                         If Not String.IsNullOrEmpty(r("Thu")) Then
+                            Dim co_tuan As Boolean = False
+                            Dim co_buoi As Boolean = False
                             For Each r_ds As DataRow In ds.Rows
 
                                 If r("Tu_tuan") <= r_ds("Tuan_thu") And r("Den_tuan") >= r_ds("Tuan_thu") Then
-                                    If Not r_ds("Thus").ToString.Split(",").Contains(r("Thu")) Then
-                                        ds_ksc.Rows.Remove(ds_ksc.Rows(i))
-                                        ' Row i is already gone, so stop checking the other weeks
-                                        ' for it.
+                                    co_tuan = True
+                                    If r_ds("Thus").ToString.Split(",").Contains(r("Thu")) Then
+                                        co_buoi = True
+                                        ' One week holding the weekday is enough, so stop checking
+                                        ' the other weeks for it.
                                         Exit For
                                     End If
                                 End If
 
                             Next
+                            If co_tuan And Not co_buoi Then
+                                ds_ksc.Rows.Remove(ds_ksc.Rows(i))
+                            End If
                         End If
                     Next
 
@@ -201,9 +207,9 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                     ds_in.Columns.Add("Tiets") : ds_in.Columns.Add("Tuans")
                     For Each r As DataRow In ds_in.Rows
                         ' Matches on the string forms of the columns, since the query returns Thu,
-                        ' Tiet and So_tiet as text. A value containing a quote would break the
-                        ' filter expression.
-                        Dim r_time() As DataRow = ds_ksc.Select("Ten_lop_hp = '" & r("Ten_lop_hp") & "' AND Ky_hieu = '" & r("Ky_hieu") & "' AND Thu = '" & r("Thu") & "' AND So_phong = '" & r("So_phong") & "' AND So_tiet = '" & r("So_tiet") & "' AND Tiet = '" & r("Tiet") & "'")
+                        ' Tiet and So_tiet as text. Quotes in the names are doubled for the filter
+                        ' expression.
+                        Dim r_time() As DataRow = ds_ksc.Select("Ten_lop_hp = '" & r("Ten_lop_hp").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & r("Ky_hieu").ToString.Replace("'", "''") & "' AND Thu = '" & r("Thu") & "' AND So_phong = '" & r("So_phong").ToString.Replace("'", "''") & "' AND So_tiet = '" & r("So_tiet") & "' AND Tiet = '" & r("Tiet") & "' AND Ma_cb = '" & r("Ma_cb").ToString().Replace("'", "''") & "'")
 
                         If r_time.Length > 0 Then
                             ' Each helper call gets its own copy of the period and week tables.
@@ -294,7 +300,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                         For Each r As DataRow In ds_in.Rows
                             ' The filter uses only section name and course code, so all weekdays
                             ' and rooms of a section fold into one row.
-                            Dim r_time() As DataRow = _tkbLopHC.Select("Ten_lop_hp = '" & r("Ten_lop_hp") & "' AND Ky_hieu = '" & r("Ky_hieu") & "'")
+                            Dim r_time() As DataRow = _tkbLopHC.Select("Ten_lop_hp = '" & r("Ten_lop_hp").ToString.Replace("'", "''") & "' AND Ky_hieu = '" & r("Ky_hieu").ToString.Replace("'", "''") & "'")
                             If r_time.Length > 0 Then
 
                                 r("Thoi_gian_bat_dau") = GetListThoiGianBatDau(r_time)
