@@ -68,7 +68,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
                         Dim datThongTinLop = GetThongTinLopHC(arrLops(i))
                         Dim strCoSo = ""
                         Dim strHocKy = ""
-                        Dim strHeDaoTao As String = "LỚP " & datThongTinLop.Rows(0)("Ten_lop") & " HỆ " & datThongTinLop.Rows(0)("Ten_he").ToString.ToUpper & " NGÀNH " & datThongTinLop.Rows(0)("Chuyen_nganh").ToString.ToUpper
+                        Dim strHeDaoTao As String = ""
                         If datThongTinLop.Rows.Count() > 0 Then
                             strCoSo = datThongTinLop.Rows(0)("Dia_chi").ToString
                             strHocKy = "THỜI KHÓA BIỂU HỌC KỲ " + cmbHocKy.Text
@@ -329,7 +329,7 @@ ORDER BY b.Ten_lop_hp, Thoi_gian, a.Thu", row("ID_lop"), mKy_dang_ky)
                 report.ExportToXlsx(stream1, options)
                 getWb.LoadFromStream(stream1)
                 Dim sheet = getWb.Worksheets(0)
-                sheet.Name = row("Ten_lop").ToString()
+                sheet.Name = TenSheetHopLe(row("Ten_lop").ToString(), wb)
                 wb.Worksheets.AddCopy(sheet)
                 stream1.Close()
             Next
