@@ -137,6 +137,9 @@ Partial Public Class frmXepThoiKhoaBieu_DonGian
       luKhoaHoc.EditValue = Nothing
       luID_chuyen_nganh.EditValue = Nothing
       loader = True
+      ' The system is cleared above, so no timetable loads: the previous period's rows are dropped.
+      dtSouce = Nothing
+      grcDanhSach.DataSource = Nothing
 
    End Sub
    Private Sub luID_he_EditValueChanged(sender As Object, e As EventArgs) Handles luID_he.EditValueChanged
