@@ -236,7 +236,7 @@ Partial Public Class frmXepThoiKhoaBieu_DonGian
             ElseIf e.Column.FieldName.Contains("Hoc_ky_vao_diem") Or e.Column.FieldName.Contains("Nam_hoc_vao_diem") Then
                 ' Both grading fields must be filled before either is saved. A term of 0 is
                 ' accepted.
-                If dr("Hoc_ky_vao_diem") >= 0 AndAlso dr("Nam_hoc_vao_diem").ToString <> "" Then
+                If dr("Hoc_ky_vao_diem").ToString <> "" AndAlso dr("Hoc_ky_vao_diem") >= 0 AndAlso dr("Nam_hoc_vao_diem").ToString <> "" Then
                     Dim hk_nh As String = "Update PLAN_LopTinChi_TC set Hoc_ky_vao_diem=" & dr("Hoc_ky_vao_diem") & ", Nam_hoc_vao_diem=N'" & dr("Nam_hoc_vao_diem").ToString.Trim.Replace("'", "''") & "'  where ID_lop_tc=" & dr("ID_lop_tc")
                     Connect.Execute(hk_nh)
                 End If
