@@ -104,8 +104,8 @@ Partial Public Class frmXepThoiKhoaBieu_DonGian
                         Dim lopTinChiID As Integer = dtGrid.Rows(i)("ID_lop_tc")
 
                         ' A class with any registered student is never deleted. Yes skips it and
-                        ' goes on; No returns at once, and the classes already deleted stay
-                        ' deleted with no grid refresh.
+                        ' goes on; No returns at once, reloading the grid if any class was
+                        ' already deleted.
                         Dim queryCheck As String = "Select COUNT(ID_sv) AS SL FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=" & lopTinChiID
                         Dim dtCheck = ESSConnect.Connect.SelectTable(queryCheck)
                         If dtCheck.Rows.Count > 0 Then
@@ -115,6 +115,7 @@ Partial Public Class frmXepThoiKhoaBieu_DonGian
                                     If Windows.Forms.DialogResult.Yes = MessageBox.Show("Lớp " & dtGrid.Rows(i)("Ten_lop_tc") & " này đã có sinh viên đăng ký, không thể xóa lớp này?, nhấn Yes để tiếp tục xóa các lớp còn lại, nhấn No để thoát tiến trình xóa!", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Information) Then
                                         Continue For
                                     Else
+                                        If coXoa Then HienThiThoiKhoaBieu()
                                         Exit Sub
                                     End If
                                 Else
@@ -248,13 +249,16 @@ Partial Public Class frmXepThoiKhoaBieu_DonGian
             Return False
         Else
 
-            ' Every comparison is strict, so an event never matches itself, and two events that
-            ' only touch at an endpoint (one ends when the other starts) do not count as a clash.
+            ' The overlap comparisons are strict, so two events that only touch at an endpoint
+            ' (one ends when the other starts) do not count as a clash; another event with the
+            ' same start and end counts when it falls on the same day and periods, while an event
+            ' never matches itself.
             Dim listResult = mListSuKien.Where(Function(x) x.ID_cb = objSuKien.ID_cb _
                                                AndAlso ((objSuKien.Tu_ngay < x.Tu_ngay AndAlso x.Tu_ngay < objSuKien.Den_ngay) _
                                                         OrElse (objSuKien.Tu_ngay < x.Den_ngay AndAlso x.Den_ngay < objSuKien.Den_ngay) _
                                                         OrElse (x.Tu_ngay < objSuKien.Tu_ngay AndAlso objSuKien.Tu_ngay < x.Den_ngay) _
-                                                        OrElse (x.Tu_ngay < objSuKien.Den_ngay AndAlso objSuKien.Den_ngay < x.Den_ngay)
+                                                        OrElse (x.Tu_ngay < objSuKien.Den_ngay AndAlso objSuKien.Den_ngay < x.Den_ngay) _
+                                                        OrElse (x IsNot objSuKien AndAlso x.Tu_ngay = objSuKien.Tu_ngay AndAlso x.Den_ngay = objSuKien.Den_ngay AndAlso x.Thu = objSuKien.Thu AndAlso x.Tiet < objSuKien.Tiet + objSuKien.So_tiet AndAlso objSuKien.Tiet < x.Tiet + x.So_tiet)
                                                         )).ToList
 
             If listResult.Count > 0 Then
@@ -386,7 +390,7 @@ Partial Public Class frmXepThoiKhoaBieu_DonGian
             bgrvDanhSach_FocusedRowChanged(Nothing, Nothing)
 
         Catch ex As Exception
-
+            ThongBao(ex.Message)
         End Try
     End Sub
 
@@ -437,7 +441,7 @@ Partial Public Class frmXepThoiKhoaBieu_DonGian
             bgrvDanhSach_FocusedRowChanged(Nothing, Nothing)
 
         Catch ex As Exception
-
+            ThongBao(ex.Message)
         End Try
     End Sub
 
