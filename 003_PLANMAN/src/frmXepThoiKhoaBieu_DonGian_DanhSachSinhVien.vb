@@ -248,6 +248,7 @@ Public Class frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien
                                             "    END"
                                                     )
 
+                                            ListID_sv.Add(ID_sv) 'Chia sinh vien tu dong vao lop ly thuyet 
                                             SaveLogDangKyAndUpdateDonGia(ID_sv, mID_lop_tc, True)
 
                                             ' Successful rows are not added to data_dt_return, so
@@ -260,7 +261,6 @@ Public Class frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien
                                             dr("Trang_thai") = ex.ToString
                                             data_dt_return.Rows.Add(dr.ItemArray)
                                         End Try
-                                        ListID_sv.Add(ID_sv) 'Chia sinh vien tu dong vao lop ly thuyet 
                                     End If
                                 End If
                             End If
@@ -305,6 +305,7 @@ Public Class frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien
         Try
             Call ExportGirdControlToFile(grcDanhSach)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -521,8 +522,8 @@ Public Class frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien
                 Dim ID_lop_tc_new As Integer = f.ID_lop_tc
 
                 Dim cho_trong As Integer = f.Cho_trong
-                ' Answering Yes does not cap the loop at cho_trong: every selected student is
-                ' still processed, and Cho_trong is recomputed afterwards.
+                ' Answering Yes caps the moves at cho_trong, and Cho_trong is recomputed
+                ' afterwards.
                 If cho_trong < dt_sinhvien.Rows.Count Then
                     If Windows.Forms.DialogResult.No = MessageBox.Show("Chỉ còn " & cho_trong & " chỗ trống, bạn có muốn chuyển " & cho_trong & "/" & dt_sinhvien.Rows.Count & " sang lớp mới ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
                         Exit Sub
@@ -532,6 +533,7 @@ Public Class frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien
                 Dim dem_trunglich As Integer = 0
                 Dim dem_success As Integer = 0
                 For Each row As DataRow In dt_sinhvien.Rows
+                    If cho_trong < dt_sinhvien.Rows.Count AndAlso dem_success >= cho_trong Then Exit For
 
                     ' BoCheckTrungLich jumps straight to the update and bypasses the clash check.
                     If f.BoCheckTrungLich = True Then
@@ -705,6 +707,7 @@ CHUYENLOP:
                 Dim dem_trunglich As Integer = 0
                 Dim dem_success As Integer = 0
                 For Each row As DataRow In dt_sinhvien.Rows
+                    If cho_trong < dt_sinhvien.Rows.Count AndAlso dem_success >= cho_trong Then Exit For
 
                     If f.BoCheckTrungLich = True Then
                         GoTo CHUYENLOP
@@ -831,7 +834,7 @@ CHUYENLOP:
             PrintXtraReport(f)
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
