@@ -88,6 +88,7 @@ Public Class frnESS_PhanQuyenDotXep
             Me.Tag = True
         Catch ex As Exception
             Me.Tag = False
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
             Return
         End Try
     End Sub
