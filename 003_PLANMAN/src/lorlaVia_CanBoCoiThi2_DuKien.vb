@@ -20,6 +20,7 @@ Public Class lorlaVia_CanBoCoiThi2_DuKien
         Try
             Call LoadDuLieu()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -53,6 +54,11 @@ Public Class lorlaVia_CanBoCoiThi2_DuKien
             ' because Chon is read again as 0.
             LoadDuLieu()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Try
+                LoadDuLieu()
+            Catch
+            End Try
         End Try
     End Sub
 
@@ -68,6 +74,11 @@ Public Class lorlaVia_CanBoCoiThi2_DuKien
             ' Reloading returns removed staff to the unplanned list with all ticks cleared.
             LoadDuLieu()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Try
+                LoadDuLieu()
+            Catch
+            End Try
         End Try
     End Sub
 End Class
