@@ -251,8 +251,8 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
 
     Private Sub btnDuyetSinhVienCaiThien_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles btnDuyetSinhVienCaiThien.ButtonClick
         Try
-            ' Any exception here, such as when no row is focused, is caught and ignored, so the
-            ' click then does nothing.
+            ' Any exception here, such as when no row is focused, is caught and its message is
+            ' shown, and the dialog is not opened.
             Dim _ID_dot_thi As Integer = grvDanhSach.GetFocusedDataRow()("ID_dot_thi")
             Dim _ID_mon As Integer = grvDanhSach.GetFocusedDataRow()("ID_mons")
             ' The dialog opens modally, and only when both the period and the subject are
@@ -260,8 +260,10 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
             If _ID_dot_thi > 0 And _ID_mon > 0 Then
                 Dim _frm As New lorlaVia_DanhSachSinhVienCaiThien(_ID_dot_thi, _ID_mon, cmbHoc_ky.SelectedValue, cmbNam_hoc.Text)
                 _frm.ShowDialog()
+                _frm.Dispose()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
