@@ -190,6 +190,10 @@ ELSE
                 Dim dtInfo As DataTable = Connect.SelectTable("SELECT * FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & ID_dot_thi & " AND ID_mons = '" & ID_mon & "' AND ID_thanh_phan_thi = " & ID_thanh_phant_thi & " AND [Group] = " & Group_, False, 300)
                 Dim flag As Boolean = False
                 For Each rowPhong As DataRow In dtInfo.Rows
+                    If IsDBNull(rowPhong("ID_phong")) OrElse IsDBNull(rowPhong("Ngay_thi")) Then
+                        flag = True
+                        Continue For
+                    End If
                     ' A failing room records its error on the subject and the loop moves on to the
                     ' next room.
                     Try
@@ -265,11 +269,12 @@ WHERE b.ID_dot_thi_phong = {0}", rowPhong("ID_dot_thi_phong")))
             End If
             
             ' This deletes without asking for confirmation. An exception skips the reload and
-            ' shows no message.
+            ' shows the error message.
             sqlCommand = String.Format("DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi_du_kien IN ({0})", GetTableList(dtChon, "ID_dot_thi_du_kien"))
             Connect.Execute(sqlCommand)
             LoadDuLieu()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
