@@ -23,6 +23,10 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
             ' A cancelled or non-numeric entry cannot convert to Integer. It throws, and the outer
             ' handler shows the message before anything is written.
             Dim iSoPhong As Integer = InputBox("Nhập số lượng phòng", "Nhập", "1")
+            If iSoPhong < 1 Then
+                MessageBox.Show("Số lượng phòng phải lớn hơn 0", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
             Dim soTietThi = getSoTietThi(dr("ID_mons"))
 
             ' A group's rooms are identified by session, subject, exam component and group
@@ -51,8 +55,10 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                     Dim i_Si_so_total = 0
                     ' Math.Round uses banker's rounding, and the last room takes the remainder.
                     ' For example, 50 students in 4 rooms gives 12.5, which rounds to 12, so the
-                    ' rooms get 12, 12, 12 and 14.
+                    ' rooms get 12, 12, 12 and 14. A share that would leave the last room less than
+                    ' nothing rounds down instead: 9 students in 6 rooms get 1, 1, 1, 1, 1 and 4.
                     Dim i_Si_so As Integer = Math.Round(iTongSo_ / dtTemp.Rows.Count)
+                    If i_Si_so * (dtTemp.Rows.Count - 1) > iTongSo_ Then i_Si_so = iTongSo_ \ dtTemp.Rows.Count
                     For r = 0 To dtTemp.Rows.Count - 1
 
                         If r = (dtTemp.Rows.Count - 1) Then
@@ -91,6 +97,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                     ' Same split as when rooms are removed. For example, 10 students in 3 rooms
                     ' gives 3.33, rounded to 3, so the rooms get 3, 3 and 4.
                     Dim i_Si_so As Integer = Math.Round(iTongSo_ / dtTemp.Rows.Count)
+                    If i_Si_so * (dtTemp.Rows.Count - 1) > iTongSo_ Then i_Si_so = iTongSo_ \ dtTemp.Rows.Count
                     For r = 0 To dtTemp.Rows.Count - 1
 
                         If r = (dtTemp.Rows.Count - 1) Then
@@ -129,6 +136,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                 ' Same even split for a group with no rooms yet. The last insert gets Tong_so
                 ' minus what the earlier rooms took.
                 Dim iSe_So As Integer = Math.Round(iTongSo / iSoPhong)
+                If iSe_So * (iSoPhong - 1) > iTongSo Then iSe_So = iTongSo \ iSoPhong
 
                 Dim total_si_so As Integer = 0
 
@@ -152,7 +160,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
             If iSoPhong = 1 Then
                 Dim dtRoom = ESSConnect.Connect.SelectTable("SELECT * FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dr("ID_dot_thi") & " AND ID_mons = " & dr("ID_mons") & " AND ID_thanh_phan_thi = " & dr("ID_thanh_phan_thi") & " AND [Group] = " & dr("Group"))
                 If dtRoom.Rows.Count = 1 Then
-                    Dim sqlGetTotalSinhVien = String.Format("SELECT x.*, ROW_NUMBER() OVER ({4}) AS SBD, Convert(bit,0) AS isDa_chia, 0 ID_loai_doi_tuong_thi FROM ( 
+                    Dim sqlGetTotalSinhVien = String.Format("SELECT x.*, ROW_NUMBER() OVER (ORDER BY x.Ten_lop, Left(dbo.getName(x.Ho_ten), 1), dbo.getName(x.Ho_ten)) AS SBD, Convert(bit,0) AS isDa_chia, 0 ID_loai_doi_tuong_thi FROM ( 
 Select DISTINCT a.ID_dot_thi, a.ID_mon, e.Ten_lop, c.ID_sv, d.Ma_sv, d.Ngay_sinh, d.Ho_ten 
 FROM TCT_DotThi_Mon a JOIN 
 STU_DanhSachLopTinChi b ON b.ID_lop_tc = a.ID_lop_tc AND b.Huy_dang_ky = 0 JOIN 
@@ -178,9 +186,9 @@ WHERE c.Trang_thai IN(0,4) AND a.ID_dot_thi = {0} AND a.ID_mon = {1} AND a.ID_th
 
                     For iRoom As Integer = 0 To dtRoom.Rows.Count - 1
                         For ig As Integer = 0 To dt.Rows.Count - 1
-                            SplashScreenManager.Default.SetWaitFormDescription($"Sinh viên: {ig + 1}/{dt.Rows.Count}")
+                            If Not IsNothing(SplashScreenManager.Default) Then SplashScreenManager.Default.SetWaitFormDescription($"Sinh viên: {ig + 1}/{dt.Rows.Count}")
                             ' isDa_chia marks students already placed so later rooms skip them. An
-                            ' insert that fails is swallowed and leaves the flag False.
+                            ' insert that fails stops the run and its error is shown.
                             If dt.Rows(ig)("isDa_chia") = False Then
                                 Try
                                     ' SBD is zero-padded to three digits, so 7 becomes 007. The
@@ -189,7 +197,7 @@ WHERE c.Trang_thai IN(0,4) AND a.ID_dot_thi = {0} AND a.ID_mon = {1} AND a.ID_th
                                     ESSConnect.Connect.Execute(String.Format("INSERT INTO TCT_DotThi_ThiSinh(ID_dot_thi_phong,ID_sv,SBD,ID_loai_doi_tuong_thi,Hoc_ky_diem, Nam_hoc_diem, Dot_hoc_diem) VALUES ({0},'{1}','{2}',{3},{4}, '{5}', {6})", dtRoom.Rows(iRoom)("ID_dot_thi_phong"), dt.Rows(ig)("ID_sv"), CInt(dt.Rows(ig)("SBD")).ToString("D3"), CInt(dt.Rows(ig)("ID_loai_doi_tuong_thi")), hockySelect, Replace(namhocSelect, "'", "''"), dotchiaphong))
                                     dt.Rows(ig)("isDa_chia") = True
                                 Catch ex As Exception
-
+                                    Throw
                                 End Try
                             End If
                         Next
