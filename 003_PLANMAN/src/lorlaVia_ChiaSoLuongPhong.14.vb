@@ -51,6 +51,10 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
             ' The typed text is converted to Integer. Cancel or non-numeric text fails the
             ' conversion and goes to the Catch before any room is changed.
             Dim soluong As Integer = InputBox("Nhập số lượng phòng", "Nhập", 1)
+            If soluong < 1 Then
+                MessageBox.Show("Số lượng phòng không hợp lệ", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
             SplashScreenManager.ShowForm(Me, GetType(waitForm), False, False, False)
             SplashScreenManager.Default.SetWaitFormDescription("Đang khởi tạo dữ liệu...")
             For k As Integer = 0 To dt.Rows.Count - 1 Step 1
@@ -78,8 +82,10 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                         Dim psum As Integer = 0
                         ' Math.Round rounds halves to even. For example, 10 students in 4 rooms
                         ' gives 2.5, which rounds to 2, so the sizes are 2, 2, 2, 4. 11 students
-                        ' in 4 rooms gives 3, 3, 3, 2.
+                        ' in 4 rooms gives 3, 3, 3, 2. A share that would leave the last room
+                        ' less than nothing rounds down instead: 9 students in 6 rooms get 1, 1, 1, 1, 1, 4.
                         Dim [each] As Integer = Math.Round(siso / tbPhong.Rows.Count)
+                        If [each] * (tbPhong.Rows.Count - 1) > siso Then [each] = siso \ tbPhong.Rows.Count
                         For i As Integer = 0 To tbPhong.Rows.Count - 1 Step 1
                             ' The last room takes Tong_so minus the other shares, so the sizes
                             ' always add up to Tong_so. That room can be larger or smaller than
@@ -105,6 +111,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                         Dim siso As Integer = row("Tong_so")
                         Dim psum As Integer = 0
                         Dim [each] As Integer = Math.Round(siso / tbPhong.Rows.Count)
+                        If [each] * (tbPhong.Rows.Count - 1) > siso Then [each] = siso \ tbPhong.Rows.Count
                         For i As Integer = 0 To tbPhong.Rows.Count - 1 Step 1
                             If i = tbPhong.Rows.Count - 1 Then
                                 Execute($"UPDATE TCT_DotThi_Phong SET Ten_phong = N'P {i + 1}', Si_so = {siso - psum} WHERE ID_dot_thi_phong = {tbPhong.Rows(i)("ID_dot_thi_phong")}")
@@ -121,6 +128,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                     Dim siso As Integer = row("Tong_so")
                     Dim psum As Integer = 0
                     Dim [each] As Integer = Math.Round(siso / soluong)
+                    If [each] * (soluong - 1) > siso Then [each] = siso \ soluong
                     For i As Integer = 0 To soluong - 1 Step 1
                         If i = soluong - 1 Then
                             Execute($"INSERT INTO TCT_DotThi_Phong(ID_dot_thi, ID_mons, Ten_phong, Si_so, ID_thanh_phan_thi, [Group], So_tiet) VALUES ({row("ID_dot_thi")}, {row("ID_mons")}, N'P {i + 1}',{siso - psum}, {row("ID_thanh_phan_thi")}, {row("Group")},{SoTietThi})")
