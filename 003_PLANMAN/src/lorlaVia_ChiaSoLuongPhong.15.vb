@@ -132,7 +132,7 @@ WHERE c.Trang_thai IN(0,4) AND a.ID_dot_thi = {0} AND a.ID_mon = {1} AND a.ID_th
                                 ' the next room tries them again.
                                 dem += 1
                             Catch ex As Exception
-
+                                If i = dskl.Rows.Count - 1 Then Throw
                             End Try
 
                         End If
@@ -246,7 +246,7 @@ WHERE c.Trang_thai IN (0,4) AND a.Duyet = 1 And e.ID_dot_thi = {3}
                                 dsdtduthi.Rows(j)("isDa_chia") = True
                                 dem += 1
                             Catch ex As Exception
-
+                                If i = dskl.Rows.Count - 1 Then Throw
                             End Try
                         End If
                     Next
