@@ -75,6 +75,7 @@ c.ID_sv NOT IN (SELECT ID_sv FROM STU_DanhSachKhongThi WHERE Hoc_ky = '{5}' AND 
         Dim hoc_ky As Integer = cmbHoc_ky.Text
         Dim nam_hoc As String = cmbNam_hoc.Text
         Dim dot_thi = 1
+        Dim loiChen As Exception = Nothing
         Dim i As Integer = 0
         While i <= _tableExecute.Rows.Count - 1
           Dim si_so As Integer = _tableExecute.Rows(i)("Si_so")
@@ -109,7 +110,7 @@ c.ID_sv NOT IN (SELECT ID_sv FROM STU_DanhSachKhongThi WHERE Hoc_ky = '{5}' AND 
                 _tableDiff.Rows(sv_index).Item("isDa_chia") = True
                 sl_da_chia_phong += 1
               Catch ex As Exception
-
+                loiChen = ex
               End Try
             End If
             sv_index += 1
@@ -121,6 +122,9 @@ c.ID_sv NOT IN (SELECT ID_sv FROM STU_DanhSachKhongThi WHERE Hoc_ky = '{5}' AND 
           i += 1
         End While
 
+        If loiChen IsNot Nothing AndAlso _tableDiff.Select("isDa_chia = False").Length > 0 Then
+          Throw loiChen
+        End If
         SplashScreenManager.CloseForm(False)
         MessageBox.Show("Thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
