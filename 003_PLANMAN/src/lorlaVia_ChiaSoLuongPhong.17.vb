@@ -100,19 +100,20 @@ WHERE c.Trang_thai IN(0,4) AND a.ID_dot_thi = {0} AND a.ID_mon = {1} AND a.ID_th
                             lsSQL.Add($"INSERT INTO TCT_DotThi_ThiSinh(ID_dot_thi_phong,ID_sv,SBD,ID_loai_doi_tuong_thi,Hoc_ky_diem, Nam_hoc_diem, Dot_hoc_diem) VALUES ({newID},'{dtLHPSV.Rows(iiSV)("ID_sv")}','{CInt(dtLHPSV.Rows(iiSV)("SBD")).ToString("D3")}',{CInt(dtLHPSV.Rows(iiSV)("ID_loai_doi_tuong_thi"))},{Hoc_ky}, '{Nam_hoc.Replace("'", "''")}', {Dot_hoc})")
                         End If
                     Next
-                    ' If the insert batch fails, the error is ignored: the room stays and the loop
-                    ' goes on.
+                    ' If the insert batch fails, the room and any of its candidates are removed and
+                    ' the error ends the run.
                     Try
                         Connect.Execute(String.Join(vbCrLf, lsSQL))
                     Catch ex As Exception
-
+                        Connect.Execute($"DELETE TCT_DotThi_Phong WHERE ID_dot_thi_phong = {newID}" + vbCrLf + $"DELETE TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = {newID}")
+                        Throw
                     End Try
                     Await UpdateThongTinPhongThi(CInt(drMon("ID_dot_thi")), CInt(drMon("ID_mons")), newID)
                 Next
                 Try
                     Connect.Execute("UPDATE TCT_DotThi_DuKienMoPhong SET Si_so_max = " & curSBD & ", So_luong_phong = " & dtLHP.Rows.Count & " WHERE ID_dot_thi_du_kien = " & drMon("ID_dot_thi_du_kien"))
                 Catch ex As Exception
-
+                    Throw
                 End Try
             Next
             SplashScreenManager.CloseForm(False)
