@@ -37,7 +37,7 @@ FROM TCT_DotThi WHERE Hoc_ky = {CInt(cmbHoc_ky.Text)} AND Nam_hoc = '{cmbNam_hoc
             mdlCommon.getGlobalHocKy = cmbHoc_ky.SelectedValue
             mdlCommon.getGlobalNamHoc = cmbNam_hoc.SelectedValue
         Catch ex As Exception
-
+            MessageBox.Show("Lỗi: " & ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -97,6 +97,7 @@ FROM TCT_DotThi WHERE Hoc_ky = {CInt(cmbHoc_ky.Text)} AND Nam_hoc = '{cmbNam_hoc
                 CacheConnect.ClearCacheContainKey("TCT_DotThi_Phong")
             End If
         Catch ex As Exception
+            MessageBox.Show("Lỗi: " & ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -114,6 +115,7 @@ FROM TCT_DotThi WHERE Hoc_ky = {CInt(cmbHoc_ky.Text)} AND Nam_hoc = '{cmbNam_hoc
                 CacheConnect.ClearCacheContainKey("TCT_DotThi_Phong")
             End If
         Catch ex As Exception
+            MessageBox.Show("Lỗi: " & ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
