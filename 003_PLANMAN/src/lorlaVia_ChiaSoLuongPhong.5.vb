@@ -59,6 +59,12 @@ PLAN_MonTinChi_TC h ON g.ID_mon_tc = h.ID_mon_tc
 WHERE d.Trang_thai IN(0,4) AND a.ID_dot_thi = " & ID_dot_thi & " AND a.ID_mon = " & ID_mons & " AND a.ID_thanh_phan_thi = " & ID_thanh_phan_thi & " AND a.[Group] = " & groupValue)
             End If
 
+            ' Throws when the term text is not a whole number or no session is selected in luDot;
+            ' that is caught below before anything is deleted.
+            Dim hocKyValue As Integer = CInt(cmbHoc_ky.Text)
+            Dim lanThiValue As Object = luDot.GetSelectedDataRow()("Lan_thi")
+            Dim dotThiValue As Object = luDot.GetSelectedDataRow()("Dot_thi")
+
             ' Old exam records for these rooms are cleared before rebuilding. The exam rows are
             ' deleted first because they are found by joining through the room rows, which the
             ' second statement removes. This is skipped when the session has no rooms.
@@ -74,8 +80,7 @@ DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_dot_thi_phong IN ({0})", GetTableLis
             Dim new_ID_thi As Integer = 0
             'Tạo tổ chức thi
             Dim data(17) As System.Data.SqlClient.SqlParameter
-            ' Throws when the term text is not a whole number; that is caught below.
-            data(0) = New System.Data.SqlClient.SqlParameter("@Hoc_ky", CInt(cmbHoc_ky.Text))
+            data(0) = New System.Data.SqlClient.SqlParameter("@Hoc_ky", hocKyValue)
             data(1) = New System.Data.SqlClient.SqlParameter("@Nam_hoc", cmbNam_hoc.Text)
 
             If tblCheckLoaiDS.Rows.Count > 0 Then
@@ -90,9 +95,8 @@ DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_dot_thi_phong IN ({0})", GetTableLis
             End If
 
             data(4) = New System.Data.SqlClient.SqlParameter("@ID_mon", ID_mons)
-            ' Throws when no session is selected in luDot; that is caught below.
-            data(5) = New System.Data.SqlClient.SqlParameter("@Lan_thi", luDot.GetSelectedDataRow()("Lan_thi"))
-            data(6) = New System.Data.SqlClient.SqlParameter("@Dot_thi", luDot.GetSelectedDataRow()("Dot_thi"))
+            data(5) = New System.Data.SqlClient.SqlParameter("@Lan_thi", lanThiValue)
+            data(6) = New System.Data.SqlClient.SqlParameter("@Dot_thi", dotThiValue)
             ' The first room's date and periods stand for the whole exam. With no rooms, Rows(0)
             ' throws before the insert runs, so nothing is written and the function returns False.
             data(7) = New System.Data.SqlClient.SqlParameter("@Ngay_thi", tbl.Rows(0).Item("Ngay_thi"))
