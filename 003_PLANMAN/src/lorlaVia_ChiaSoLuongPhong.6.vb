@@ -120,7 +120,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
 
                 Else
                     ' When the count is unchanged, only names and sizes are rewritten, and
-                    ' Si_so_max keeps its stored value.
+                    ' Si_so_max takes the new capacity.
                     dtPhong = Connect.SelectTable("SELECT * FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & r("ID_dot_thi") & " AND ID_mons = " & r("ID_mons") & " AND ID_thanh_phan_thi = " & r("ID_thanh_phan_thi") & " AND [Group] = " & r("Group"))
 
                     Dim tong As Integer = 0
@@ -134,7 +134,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                         End If
                         tong = tong + tru
                     Next
-                    Connect.Execute("UPDATE TCT_DotThi_DuKienMoPhong SET So_luong_phong = " & dtPhong.Rows.Count & " WHERE ID_dot_thi_du_kien = " & r("ID_dot_thi_du_kien"))
+                    Connect.Execute("UPDATE TCT_DotThi_DuKienMoPhong SET Si_so_max = " & tru & ", So_luong_phong = " & dtPhong.Rows.Count & " WHERE ID_dot_thi_du_kien = " & r("ID_dot_thi_du_kien"))
                 End If
             End If
 
@@ -200,12 +200,13 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
 
     Private Sub btnXemDanhSachThiSinh_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnXemDanhSachThiSinh.ItemClick
         Try
-            ' Any error, including having no focused room, is ignored and no dialog opens.
+            ' Any error, including having no focused room, is shown and no dialog opens.
             Dim rPhong As DataRow = grvDanhSachPhong.GetFocusedDataRow
             Dim frm As New lorlaVia_XemDanhSachThiSinh(rPhong("ID_dot_thi_phong"))
             frm.ShowDialog()
-
+            frm.Dispose()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
