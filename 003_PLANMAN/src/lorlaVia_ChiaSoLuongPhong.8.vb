@@ -13,6 +13,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
             Dim f As New lorlaVia_ChiaSinhVienThuCong(CInt(dr("ID_dot_thi_phong")), CInt(dr("ID_dot_thi")), CInt(dr("ID_mons")), CInt(dr("ID_thanh_phan_thi")), CInt(dr("Group")))
             f.StartPosition = FormStartPosition.CenterScreen
             f.ShowDialog()
+            f.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try
@@ -218,14 +219,15 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                 If MessageBox.Show("Môn " & drFocus("Ten_mon") & " đã đóng túi lập phách, không thể thu hồi! Trong TH bạn lập phách hoặc đóng túi nhầm, phải xoá đi rồi mới thực hiện được thu hồi!", "Xác nhận", MessageBoxButtons.OK, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then Exit Sub
             End If
             ' Deletes run detail rows first, then rooms, then the main record, and the flag is
-            ' reset last. Errors in this block are swallowed, so the log, grid update and success
-            ' message still run.
+            ' reset last. Errors in this block go on to the outer handler, so the log, grid update
+            ' and success message do not run.
             Try
                 Connect.Execute(" DELETE MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ID_thi)
                 Connect.Execute(" DELETE MARK_ToChucThiPhong_TC WHERE ID_thi_main = " & ID_thi)
                 Connect.Execute(" DELETE MARK_TochucThi_TC WHERE ID_thi = " & ID_thi)
                 Connect.Execute(" UPDATE TCT_DotThi_DuKienMoPhong SET isGen = 0 WHERE ID_dot_thi_du_kien = " & drFocus("ID_dot_thi_du_kien"))
             Catch ex As Exception
+                Throw
             End Try
 
             SaveLog(701037, LoaiSuKien.Xoa, gobjUser.FullName & " thu hồi tổ chức thi " & drFocus("Ten_mon"))
