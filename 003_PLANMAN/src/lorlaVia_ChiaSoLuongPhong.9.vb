@@ -27,6 +27,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
             Dim frm As New lorlaVia_ChonPhongHoc
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
+            frm.Dispose()
             ' Work only starts when the dialog has left a DataTable in Tag.
             If frm.Tag IsNot Nothing Then
                 Dim tblPhong As DataTable = CType(frm.Tag, DataTable)
@@ -67,15 +68,16 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                         ' and 5 students in 2 rooms gives 2.
                         Dim sucChuaMax As Integer = CInt(Math.Round(soSVCanTinh / tblDSDotThiPhong.Rows.Count))
                         For i As Integer = 0 To tblPhong.Rows.Count - 1
-                            ' Every room except the last is filled to its capacity, and the last
-                            ' room takes what is left. With rooms of 40, 40 and 30 and 100
+                            ' Every room except the last is filled to its capacity or to the
+                            ' students left, whichever is smaller, and the last room takes what
+                            ' is left. With rooms of 40, 40 and 30 and 100
                             ' students, the sizes are 40, 40 and 20.
                             If i = tblPhong.Rows.Count - 1 Then
                                 Connect.Execute("UPDATE TCT_DotThi_Phong SET Ten_phong = N'P " & i + 1 & "', Si_so = " & soSVCanTinh - soSVDaTinh & ", ID_phong = " & tblPhong.Rows(i).Item("ID_phong") & " WHERE ID_dot_thi_phong = " & tblDSDotThiPhong.Rows(i).Item("ID_dot_thi_phong"))
                             Else
-                                Connect.Execute("UPDATE TCT_DotThi_Phong SET Ten_phong = N'P " & i + 1 & "', Si_so = " & tblPhong.Rows(i).Item("Suc_chua") & ", ID_phong = " & tblPhong.Rows(i).Item("ID_phong") & " WHERE ID_dot_thi_phong = " & tblDSDotThiPhong.Rows(i).Item("ID_dot_thi_phong"))
+                                Connect.Execute("UPDATE TCT_DotThi_Phong SET Ten_phong = N'P " & i + 1 & "', Si_so = " & Math.Min(CInt(tblPhong.Rows(i).Item("Suc_chua")), soSVCanTinh - soSVDaTinh) & ", ID_phong = " & tblPhong.Rows(i).Item("ID_phong") & " WHERE ID_dot_thi_phong = " & tblDSDotThiPhong.Rows(i).Item("ID_dot_thi_phong"))
                             End If
-                            soSVDaTinh += tblPhong.Rows(i).Item("Suc_chua")
+                            soSVDaTinh += Math.Min(CInt(tblPhong.Rows(i).Item("Suc_chua")), soSVCanTinh - soSVDaTinh)
                         Next
 
                         ' After the deletes, the reloaded count equals soPhongMoi.
@@ -97,22 +99,26 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                             If i = tblPhong.Rows.Count - 1 Then
                                 Connect.Execute("UPDATE TCT_DotThi_Phong SET Ten_phong = N'P " & i + 1 & "', Si_so = " & soSVCanTinh - soSVDaTinh & ", ID_phong = " & tblPhong.Rows(i).Item("ID_phong") & " WHERE ID_dot_thi_phong = " & tblDSDotThiPhong.Rows(i).Item("ID_dot_thi_phong"))
                             Else
-                                Connect.Execute("UPDATE TCT_DotThi_Phong SET Ten_phong = N'P " & i + 1 & "', Si_so = " & tblPhong.Rows(i).Item("Suc_chua") & ", ID_phong = " & tblPhong.Rows(i).Item("ID_phong") & " WHERE ID_dot_thi_phong = " & tblDSDotThiPhong.Rows(i).Item("ID_dot_thi_phong"))
+                                Connect.Execute("UPDATE TCT_DotThi_Phong SET Ten_phong = N'P " & i + 1 & "', Si_so = " & Math.Min(CInt(tblPhong.Rows(i).Item("Suc_chua")), soSVCanTinh - soSVDaTinh) & ", ID_phong = " & tblPhong.Rows(i).Item("ID_phong") & " WHERE ID_dot_thi_phong = " & tblDSDotThiPhong.Rows(i).Item("ID_dot_thi_phong"))
                             End If
-                            soSVDaTinh += tblPhong.Rows(i).Item("Suc_chua")
+                            soSVDaTinh += Math.Min(CInt(tblPhong.Rows(i).Item("Suc_chua")), soSVCanTinh - soSVDaTinh)
                         Next
                         Connect.Execute("UPDATE TCT_DotThi_DuKienMoPhong SET Si_so_max = " & sucChuaMax & ", So_luong_phong = " & tblDSDotThiPhong.Rows.Count & " WHERE ID_dot_thi_du_kien = " & rowDs("ID_dot_thi_du_kien"))
                     ElseIf soPhongMoi = tblDSDotThiPhong.Rows.Count Then
-                        ' When the counts match, every room gets its full capacity as Si_so and
-                        ' Si_so_max is left unchanged.
+                        ' When the counts match, the records are updated in place using the same
+                        ' last-room remainder rule, and Si_so_max is recomputed.
+                        Dim soSVCanTinh As Integer = CInt(rowDs("Tong_so"))
+                        Dim soSVDaTinh As Integer = 0
+                        Dim sucChuaMax As Integer = CInt(Math.Round(soSVCanTinh / tblDSDotThiPhong.Rows.Count))
                         For i As Integer = 0 To tblPhong.Rows.Count - 1
                             If i = tblPhong.Rows.Count - 1 Then
-                                Connect.Execute("UPDATE TCT_DotThi_Phong SET Ten_phong = N'P " & i + 1 & "', Si_so = " & tblPhong.Rows(i).Item("Suc_chua") & ", ID_phong = " & tblPhong.Rows(i).Item("ID_phong") & " WHERE ID_dot_thi_phong = " & tblDSDotThiPhong.Rows(i).Item("ID_dot_thi_phong"))
+                                Connect.Execute("UPDATE TCT_DotThi_Phong SET Ten_phong = N'P " & i + 1 & "', Si_so = " & soSVCanTinh - soSVDaTinh & ", ID_phong = " & tblPhong.Rows(i).Item("ID_phong") & " WHERE ID_dot_thi_phong = " & tblDSDotThiPhong.Rows(i).Item("ID_dot_thi_phong"))
                             Else
-                                Connect.Execute("UPDATE TCT_DotThi_Phong SET Ten_phong = N'P " & i + 1 & "', Si_so = " & tblPhong.Rows(i).Item("Suc_chua") & ", ID_phong = " & tblPhong.Rows(i).Item("ID_phong") & " WHERE ID_dot_thi_phong = " & tblDSDotThiPhong.Rows(i).Item("ID_dot_thi_phong"))
+                                Connect.Execute("UPDATE TCT_DotThi_Phong SET Ten_phong = N'P " & i + 1 & "', Si_so = " & Math.Min(CInt(tblPhong.Rows(i).Item("Suc_chua")), soSVCanTinh - soSVDaTinh) & ", ID_phong = " & tblPhong.Rows(i).Item("ID_phong") & " WHERE ID_dot_thi_phong = " & tblDSDotThiPhong.Rows(i).Item("ID_dot_thi_phong"))
                             End If
+                            soSVDaTinh += Math.Min(CInt(tblPhong.Rows(i).Item("Suc_chua")), soSVCanTinh - soSVDaTinh)
                         Next
-                        Connect.Execute("UPDATE TCT_DotThi_DuKienMoPhong SET So_luong_phong = " & tblDSDotThiPhong.Rows.Count & " WHERE ID_dot_thi_du_kien = " & rowDs("ID_dot_thi_du_kien"))
+                        Connect.Execute("UPDATE TCT_DotThi_DuKienMoPhong SET Si_so_max = " & sucChuaMax & ", So_luong_phong = " & tblDSDotThiPhong.Rows.Count & " WHERE ID_dot_thi_du_kien = " & rowDs("ID_dot_thi_du_kien"))
                     End If
                 Else
                     ' With no existing records, rows are inserted directly using the same
@@ -124,9 +130,9 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                         If i = tblPhong.Rows.Count - 1 Then
                             Connect.Execute("INSERT INTO TCT_DotThi_Phong(ID_dot_thi, ID_mons, Ten_phong, Si_so, ID_thanh_phan_thi, [Group], ID_phong, So_tiet) VALUES (" & rowDs("ID_dot_thi") & ", " & rowDs("ID_mons") & ", N'P " & i + 1 & "'," & soSVCanTinh - soSVDaTinh & "," & rowDs("ID_thanh_phan_thi") & "," & rowDs("Group") & ", " & tblPhong.Rows(i).Item("ID_phong") & "," & soTiet & ")")
                         Else
-                            Connect.Execute("INSERT INTO TCT_DotThi_Phong(ID_dot_thi, ID_mons, Ten_phong, Si_so, ID_thanh_phan_thi, [Group], ID_phong, So_tiet) VALUES (" & rowDs("ID_dot_thi") & ", " & rowDs("ID_mons") & ", N'P " & i + 1 & "'," & tblPhong.Rows(i).Item("Suc_chua") & "," & rowDs("ID_thanh_phan_thi") & "," & rowDs("Group") & "," & tblPhong.Rows(i).Item("ID_phong") & "," & soTiet & ")")
+                            Connect.Execute("INSERT INTO TCT_DotThi_Phong(ID_dot_thi, ID_mons, Ten_phong, Si_so, ID_thanh_phan_thi, [Group], ID_phong, So_tiet) VALUES (" & rowDs("ID_dot_thi") & ", " & rowDs("ID_mons") & ", N'P " & i + 1 & "'," & Math.Min(CInt(tblPhong.Rows(i).Item("Suc_chua")), soSVCanTinh - soSVDaTinh) & "," & rowDs("ID_thanh_phan_thi") & "," & rowDs("Group") & "," & tblPhong.Rows(i).Item("ID_phong") & "," & soTiet & ")")
                         End If
-                        soSVDaTinh += tblPhong.Rows(i).Item("Suc_chua")
+                        soSVDaTinh += Math.Min(CInt(tblPhong.Rows(i).Item("Suc_chua")), soSVCanTinh - soSVDaTinh)
                     Next
                     Connect.Execute("UPDATE TCT_DotThi_DuKienMoPhong SET Si_so_max = " & sucChuaMax & ", So_luong_phong = " & soPhongMoi & " WHERE ID_dot_thi_du_kien = " & rowDs("ID_dot_thi_du_kien"))
                 End If
