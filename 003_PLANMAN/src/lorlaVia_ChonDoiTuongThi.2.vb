@@ -27,7 +27,7 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
     Private mliColNotEdit_MonChon As New List(Of String), mTableFileName_MonChon As String = "TCT_ChonDoiTuongThi_MonDaChon_FieldName"
     Private mliColNotEdit_MonChuaChon As New List(Of String), mTableFileName_MonChuaChon As String = "TCT_ChonDoiTuongThi_MonChuaChon_FieldName"
     Private Sub lorlaVia_ChonMon_Load(sender As Object, e As EventArgs) Handles Me.Load
-        ' An exception anywhere in this block silently skips every later step. In that case mLoad
+        ' An exception anywhere in this block skips every later step and is shown to the user. In that case mLoad
         ' stays False and the SizeChanged handler is never attached.
         Try
             SetColInGridView(grvDanhSach, mTableFileName_MonChon, mliColNotEdit_MonChon)
@@ -74,6 +74,7 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
             ' The handler is attached last so that resizing during load does not trigger it.
             AddHandler Me.SizeChanged, AddressOf lorlaVia_SizeChanged
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
