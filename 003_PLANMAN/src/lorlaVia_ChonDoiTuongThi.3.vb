@@ -125,7 +125,7 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
             str = "SELECT Convert(bit,0) as Chon, e.ID_dot_thi_mon, e.ID_dot_thi, " _
                 & "(SELECT COUNT(dsl.ID_sv) FROM STU_DanhSachLopTinChi dsl JOIN STU_DanhSach ds ON dsl.ID_sv = ds.ID_sv WHERE Duyet = 1 AND Huy_dang_ky = 0 AND ID_lop_tc = a.ID_lop_tc) AS Si_so, " _
                 & "a.Ten_lop_hp, a.ID_lop_tc, b.Ky_hieu_lop_tc, b.ID_mon_tc, b.ID_mon, d.Ky_hieu, d.Ten_mon, c.Dot, " & vbNewLine _
-                & "CONVERT(BIT,CASE WHEN (SELECT COUNT(*) FROM TCT_DotThi_DuKienMoPhong WHERE ID_mons = e.ID_mon And ID_dot_thi = 1 And isLock =1) = 0 Then 0 Else 1 End) As isLock, " _
+                & "CONVERT(BIT,CASE WHEN (SELECT COUNT(*) FROM TCT_DotThi_DuKienMoPhong WHERE ID_mons = e.ID_mon And ID_dot_thi = e.ID_dot_thi And isLock =1) = 0 Then 0 Else 1 End) As isLock, " _
                 & "'' as Ngay_ket_thuc, f.Bo_mon, g.Ten_khoa, h.ID_co_so, h.Ten_co_so, a.isThuc_hanh, d.Ten_mon AS _Ten_mon, " & vbNewLine _
                 & "i.Ten_hinh_thuc, dbo.getTenLopHanhChinhByLopTinChi(a.ID_lop_tc) as Pham_vi, e.Khoa_hocs, b.So_tin_chi," & vbNewLine _
               & "(SELECT TOP 1 gv.Ho_ten FROM PLAN_SukiensTinChi_TC sk JOIN " & vbNewLine _
@@ -188,8 +188,8 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
                 End If
             End If
             If MessageBox.Show("Xác nhận xóa lớp này ?", "Xác nhận thao tác", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                ' Errors from the log and the deletes are swallowed here, so the row is moved back
-                ' to the candidate grid whether or not the database rows were removed.
+                ' Errors from the log and the deletes are shown and end the handler, so the row is
+                ' moved back to the candidate grid only when the database rows were removed.
                 Try
                     ' The log entry is written before the deletes, so it is recorded even when a
                     ' delete fails.
@@ -201,7 +201,8 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
                     Connect.Execute(String.Format("DELETE TCT_DotThi_Phong WHERE ID_dot_thi = {0} AND ID_mons = {1}
 DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", grvDanhSach.GetFocusedDataRow()!ID_dot_thi, grvDanhSach.GetFocusedDataRow()!ID_mon))
                 Catch ex As Exception
-
+                    Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    Exit Sub
                 End Try
                 RemoveHandler grvDanhSachChon.FocusedRowChanged, AddressOf grvDanhSachChon_FocusedRowChanged
                 ' Every value below is read from the focused row of grvDanhSach, so all copying
@@ -232,7 +233,7 @@ DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", grvDa
                 AddHandler grvDanhSachChon.FocusedRowChanged, AddressOf grvDanhSachChon_FocusedRowChanged
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 #End Region
