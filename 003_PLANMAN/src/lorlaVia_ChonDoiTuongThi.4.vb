@@ -54,9 +54,9 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
             ' The candidate row is removed only after the insert and the new row succeed. If
             ' either one fails, the catch leaves it in the list.
             grvDanhSachChon.DeleteSelectedRows()
-            RemoveHandler grvDanhSach.FocusedRowChanged, AddressOf grvDanhSach_FocusedRowChanged
+            AddHandler grvDanhSach.FocusedRowChanged, AddressOf grvDanhSach_FocusedRowChanged
         Catch ex As Exception
-
+            Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -123,7 +123,9 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
             LoadChon()
             LoadDaChon()
         Catch ex As Exception
-
+            Windows.Forms.MessageBox.Show(ex.Message)
+            LoadChon()
+            LoadDaChon()
         End Try
     End Sub
 
@@ -207,7 +209,7 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
                                                           dv(i)("ID_dot_thi"), dv(i)("ID_mon")))
 
                     Catch ex As Exception
-
+                        Windows.Forms.MessageBox.Show(ex.Message)
                     End Try
                 End If
             Next
