@@ -351,6 +351,7 @@ DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", grvDa
 DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", dr("ID_dot_thi"), dr("ID_mon")))
                     Next
                 Catch ex As Exception
+                    Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End Try
                 LoadDanhSachMon()
                 LoadDanhSachMonChon()
@@ -385,6 +386,7 @@ DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", dr("I
             LoadDanhSachMon()
             LoadDanhSachMonChon()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
