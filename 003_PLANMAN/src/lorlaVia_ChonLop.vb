@@ -26,7 +26,7 @@ Public Class lorlaVia_ChonLop
             dt = d.LoadDanhMuc("SELECT ID_lop,Ten_lop,ID_lop FROM STU_LOP WHERE ID_he=" & idHe & " AND Khoa_hoc=" & khoaHoc & "")
             ExportToExcel(dt, Nothing, System.Drawing.Printing.PaperKind.A3, True)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
