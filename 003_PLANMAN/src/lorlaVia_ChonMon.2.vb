@@ -56,6 +56,7 @@ Partial Public Class lorlaVia_ChonMon
             LoadDaChon()
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
