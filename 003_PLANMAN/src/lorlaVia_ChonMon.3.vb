@@ -30,7 +30,7 @@ Partial Public Class lorlaVia_ChonMon
             Dim sSQL As String = " SELECT Convert(bit,0) as Chon, e.ID_dot_thi_mon, e.ID_dot_thi, " &
                                  "(SELECT COUNT(dsl.ID_sv) FROM STU_DanhSachLopTinChi dsl JOIN STU_DanhSach ds ON dsl.ID_sv = ds.ID_sv WHERE Duyet = 1 AND Huy_dang_ky = 0 AND ID_lop_tc = a.ID_lop_tc) AS Si_so, " &
                                  "a.Ten_lop_hp, a.ID_lop_tc, b.ID_mon_tc, b.ID_mon, d.Ky_hieu, d.Ten_mon, c.Dot, " &
-                                 vbNewLine & " CONVERT(BIT,CASE WHEN (SELECT COUNT(*) FROM TCT_DotThi_DuKienMoPhong WHERE ID_mons = e.ID_mon And ID_dot_thi = 1 And isLock =1) = 0 Then 0 Else 1 End) As isLock, " &
+                                 vbNewLine & " CONVERT(BIT,CASE WHEN (SELECT COUNT(*) FROM TCT_DotThi_DuKienMoPhong WHERE ID_mons = e.ID_mon And ID_dot_thi = e.ID_dot_thi And isLock =1) = 0 Then 0 Else 1 End) As isLock, " &
                                  "'' as Ngay_ket_thuc, f.Bo_mon, g.Ten_khoa, h.ID_co_so, h.Ten_co_so, a.isThuc_hanh, " &
                                  "d.Ten_mon AS _Ten_mon, " & vbNewLine & _
                                  " i.Ten_hinh_thuc, '' AS Pham_vi, " & vbNewLine & _
@@ -116,6 +116,8 @@ Partial Public Class lorlaVia_ChonMon
                     ESSC.Execute(String.Format("DELETE TCT_DotThi_Phong WHERE ID_dot_thi = {0} AND ID_mons = {1}" & vbNewLine & "DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", grvDanhSach.GetFocusedDataRow()!ID_dot_thi,
                                 grvDanhSach.GetFocusedDataRow()!ID_mon))
                 Catch ex As Exception
+                    Thongbao(ex.Message, Microsoft.VisualBasic.MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
+                    Return
                 End Try
 
                 ' The copy into the candidate grid is local, with no reload. ID_dot_thi_mon is 0
@@ -172,6 +174,7 @@ Partial Public Class lorlaVia_ChonMon
             grvDanhSachChon.DeleteSelectedRows()
 
         Catch ex As Exception
+            Thongbao(ex.Message, Microsoft.VisualBasic.MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -227,9 +230,8 @@ Partial Public Class lorlaVia_ChonMon
     Private Sub btnThemNhieu_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnThemNhieu.ItemClick
         Try
             Dim vdmChon As DataView = grvDanhSachChon.DataSource
-            ' Every ticked row is inserted. If one insert throws, the loop and both reloads are
-            ' skipped. Earlier inserts stay in the database while the grids still show the old
-            ' lists.
+            ' Every ticked row is inserted. If one insert throws, the loop stops, the error is
+            ' shown and both lists are reloaded. Earlier inserts stay in the database.
             For i As Integer = vdmChon.Count - 1 To 0 Step -1
                 If vdmChon(i)!Chon Then
                     Dim ID_dot_thi_mon As Integer = ESSConnect.Connect.SelectTable(" INSERT INTO TCT_DotThi_Mon(ID_dot_thi, ID_mon, ID_lop_tc) VALUES (" & mID_dot_thi & ", " & vdmChon(i)!ID_mon & ", " & vdmChon(i)!ID_lop_tc & ") " & " SELECT @@IDENTITY", False, ESS_CACHE.CacheExpiryTime.Normal).Rows(0)(0)
@@ -241,6 +243,9 @@ Partial Public Class lorlaVia_ChonMon
             LoadChon()
             LoadDaChon()
         Catch ex As Exception
+            Thongbao(ex.Message, Microsoft.VisualBasic.MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
+            LoadChon()
+            LoadDaChon()
         End Try
     End Sub
 
