@@ -50,6 +50,7 @@ Partial Public Class lorlaVia_ChonMon
                             Connect.Execute(String.Format("DELETE TCT_DotThi_Phong WHERE ID_dot_thi = {0} AND ID_mons = {1}
 DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", mdv(i)("ID_dot_thi"), mdv(i)("ID_mon")))
                         Catch ex As Exception
+                            MessageBox.Show(ex.Message)
                         End Try
                     End If
                 Next
