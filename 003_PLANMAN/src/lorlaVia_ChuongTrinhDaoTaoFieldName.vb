@@ -39,6 +39,7 @@ Public Class lorlaVia_ChuongTrinhDaoTaoFieldName
                 Dim dtData As DataTable = CType(grvDanhSach.DataSource, DataView).ToTable()
                 Dim isActive As Integer = 1, isEdit As Integer = 1, newName As String = ""
                 For Each dr As DataRow In dtData.Rows
+                    isActive = 1 : isEdit = 1
                     If Not String.IsNullOrEmpty(dr("Caption").ToString()) Then
                         newName = dr("Caption")
                     Else
@@ -73,7 +74,7 @@ Public Class lorlaVia_ChuongTrinhDaoTaoFieldName
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
