@@ -55,6 +55,7 @@ Public Class lorlaVia_ChuongTrinhDaoTaoGanPhong
                 Exit Sub
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -88,6 +89,7 @@ Public Class lorlaVia_ChuongTrinhDaoTaoGanPhong
     ''' </summary>
     Private Sub btnAdd_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles btnThem.ButtonClick
         Try
+            If (grvDanhSachPhong.GetFocusedDataRow Is Nothing) Then Exit Sub
             grvDanhSachPhongChon.AddNewRow()
             grvDanhSachPhongChon.SetRowCellValue(GridControl.NewItemRowHandle, grvDanhSachPhongChon.Columns("ID_phong"), grvDanhSachPhong.GetFocusedDataRow.Item("ID_phong"))
             grvDanhSachPhongChon.SetRowCellValue(GridControl.NewItemRowHandle, grvDanhSachPhongChon.Columns("Ten_co_so"), grvDanhSachPhong.GetFocusedDataRow.Item("Ten_co_so"))
