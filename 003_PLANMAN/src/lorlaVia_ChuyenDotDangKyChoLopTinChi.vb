@@ -28,7 +28,7 @@ Public Class lorlaVia_ChuyenDotDangKyChoLopTinChi
             Me.Tag = False
             FillCombo()
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -65,7 +65,7 @@ Public Class lorlaVia_ChuyenDotDangKyChoLopTinChi
             Dim dtb As DataTable = ESSConnect.Connect.SelectTable(sql, False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
             luKyDangKy.Properties.DataSource = dtb
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
