@@ -105,7 +105,7 @@ Public Class frmMonGiaoVien
 
             For i As Integer = 0 To Data_MonHoc.Count - 1
                 If mclsMon.CheckExist_MonGiaoVien(CInt(Data_MonHoc.Item(i)("ID_mon"))) Then
-                    mclsMon.Update_MonGiaoVien(CInt(Data_MonHoc.Item(i)("ID_mon")), CInt(Data_MonHoc.Item(i)("So_giao_vien")))
+                    mclsMon.Update_MonGiaoVien(CInt(Data_MonHoc.Item(i)("ID_mon")), CInt(IIf(Data_MonHoc.Item(i)("So_giao_vien").ToString = "", 0, Data_MonHoc.Item(i)("So_giao_vien"))))
                 Else
                     ' A new row with an empty count is stored as 0.
                     mclsMon.Insert_MonGiaoVien(CInt(Data_MonHoc.Item(i)("ID_mon")), CInt(IIf(Data_MonHoc.Item(i)("So_giao_vien").ToString = "", 0, Data_MonHoc.Item(i)("So_giao_vien"))))
