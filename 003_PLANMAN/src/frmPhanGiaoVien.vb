@@ -178,7 +178,7 @@ Public Class frmPhanGiaoVien
                         Ho_ten = CStr(fgGiaoVien(dndMouseDownRow, "Ho_ten"))
                         ' Read by fgLop_DragDrop to tell a lecturer drag from any other drop.
                         Drop = True
-                        Me.DoDragDrop(ID_cb.ToString & "-" & Ho_ten.ToString, DragDropEffects.Copy)
+                        If Me.DoDragDrop(ID_cb.ToString & "-" & Ho_ten.ToString, DragDropEffects.Copy) = DragDropEffects.None Then Drop = False
                     Else
                         Exit Sub
                     End If
@@ -201,8 +201,8 @@ Public Class frmPhanGiaoVien
             ' text.
             fgLop(ht.Row, "ID_cb") = ID_cb
             fgLop(ht.Row, "Ho_ten") = Ho_ten
-            Drop = False
         End If
+        Drop = False
     End Sub
 
     Private Sub fgLop_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fgLop.DragOver
