@@ -96,7 +96,7 @@ Public Class frmPhanGiaoVienTKB
         fg.Styles.Fixed.TextAlign = TextAlignEnum.CenterCenter
     End Sub
     Public Sub Flexgrid_setup(fg As C1FlexGrid)
-        Dim fList As New Font("Arial", 10, FontStyle.Regular And FontStyle.Bold, GraphicsUnit.Point)
+        Dim fList As New Font("Arial", 10, FontStyle.Regular Or FontStyle.Bold, GraphicsUnit.Point)
         Dim cHoc As CellStyle = fg.Styles.Add("Hoc_Style")
         cHoc.BackColor = Color.Gray
         cHoc.Border.Color = Color.Gray
@@ -179,8 +179,9 @@ Public Class frmPhanGiaoVienTKB
         Try
             Dim hti As HitTestInfo = fgGiaoVien.HitTest(e.X, e.Y)
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                ' A press outside any cell records -1, which blocks the drag.
-                If dndMouseDownRow <> -1 AndAlso dndMouseDownCol <> -1 Then
+                ' A press outside any cell records -1, which blocks the drag, and a press on the
+                ' header row 0 blocks it too.
+                If dndMouseDownRow > 0 AndAlso dndMouseDownCol <> -1 Then
                     ' The drag starts only after the pointer leaves the pressed cell, so a plain
                     ' click never starts a drag.
                     If hti.Row = dndMouseDownRow AndAlso hti.Column = dndMouseDownCol Then
