@@ -461,7 +461,14 @@ Public Class frmPhanPhongHocLyThuyet
     Private Sub optBo_mon_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optBo_mon.CheckedChanged
         Try
             fgPhongHoc.DataSource = mclsPhongHoc.DanhSachPhanPhongHocLyThuyet(IIf(optBo_mon.Checked, gobjUser.ID_khoa, 0)).DefaultView
+            If Loader Then
+                Call FormatFlexGridPhongHoc()
+                CheckPhongDaPhanLop()
+                ' Reapplies the room filters and refreshes the totals.
+                cmbID_nha_SelectedIndexChanged(cmbID_nha, EventArgs.Empty)
+            End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
