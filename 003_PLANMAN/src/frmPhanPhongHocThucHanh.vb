@@ -333,6 +333,15 @@ Public Class frmPhanPhongHocThucHanh
                     End If
                 End If
             Next
+            ' Copy the stored record ids back so later saves can update or delete new rows.
+            Dim dtTrung As DataTable = PhanPhong_BLL.Load_PhanPhongThucHanh(cmbHoc_ky.SelectedIndex + 1, cmbNam_hoc.Text, 0)
+            For j = 0 To dtTrung.Rows.Count - 1
+                For i = 0 To dt.Rows.Count - 1
+                    If dtTrung.Rows(j)("ID_kh_mon") = dt.Rows(i)("ID_kh_mon") And dtTrung.Rows(j)("Top_thu") = dt.Rows(i)("Top_thu") Then
+                        dt.Rows(i)("ID_phan_bo") = dtTrung.Rows(j)("ID_phan_bo")
+                    End If
+                Next
+            Next
             CheckPhongDaPhanLop()
             HienThiSoLuongPhanBo()
             Thongbao("Đã lưu thành công ", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
