@@ -31,6 +31,8 @@ Public Class frmTKB_open
             mOK_click = True
             Me.Close()
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
