@@ -177,6 +177,7 @@ Public Class frmThoiKhoaBieuMain_GiaoVien
     End Sub
 
     Private Sub mnuSave_as_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave_as.Click
+        Try
         Dim frm As New frmTKB_save_as
         frm.ShowDialog()
         If frm.OK_click = True Then
@@ -193,6 +194,11 @@ Public Class frmThoiKhoaBieuMain_GiaoVien
             Me.Cursor = Cursors.Default
             Thongbao("Đã ghi thành công !!!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo")
         End If
+        Catch ex As Exception
+            Call Thongbao(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     Private Sub mnuDelete_as_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDelete_as.Click
@@ -750,11 +756,12 @@ Public Class frmThoiKhoaBieuMain_GiaoVien
 
     Private Sub Reload()
         Try
-            ' A fresh us4 drops any unsaved in-memory changes. The class view is drawn whichever
-            ' tab is selected.
+            ' A fresh us4 drops any unsaved in-memory changes. The class view is drawn, then the
+            ' selected tab is redrawn and sets the report type.
             us4 = New ESS.Bussines.Xep_ThoiKhoaBieu_BLL(tuan_no, Hoc_ky, Nam_hoc)
             Call show_lop(us4.Baocao_PLAN__Lop(IIf(cmbID_he.Text <> "", cmbID_he.SelectedValue, 0), IIf(cmbKhoa_hoc.Text <> "", cmbKhoa_hoc.Text, 0), 0))
             Call Set_Style(fgLop)
+            Call Tab_Control_Load(TabControl1.SelectedIndex)
             Call Update_SK_chua_xep_lich()
         Catch ex As Exception
             Throw ex
@@ -828,6 +835,8 @@ Public Class frmThoiKhoaBieuMain_GiaoVien
                     us_next.Algo()
 
                     us_next.SaveDB()
+                ElseIf i = Tu_tuan Then
+                    us.SaveDB()
                 End If
             Next
         Catch ex As Exception
