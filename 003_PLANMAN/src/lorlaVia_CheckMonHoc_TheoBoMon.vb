@@ -40,18 +40,18 @@ Public Class lorlaVia_CheckMonHoc_TheoBoMon
             Dim Extension As String = xlsFileName.Trim.ToLower.Substring(xlsFileName.Trim.Length - 3, 3)
             If Extension = "xls" Then
                 Loader = False
+                Dim Cn As ADODB.Connection = New Connection
+                Dim Rs As ADODB.Recordset = New Recordset
                 Try
                     cmbChonFile.Items.Clear()
-                    Dim Cn As ADODB.Connection = New Connection
-                    Dim Rs As ADODB.Recordset = New Recordset
                     Cn.Open("Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source=" & xlsFileName & ";" & _
                         "Extended Properties=""Excel 8.0;HDR=YES;""")
                     Rs = Cn.OpenSchema(SchemaEnum.adSchemaTables)
                     While Rs.EOF = False
                         If Rs.Fields("TABLE_NAME").Value.ToString.Length > 0 Then
-                            ' Only schema entries ending in "$" are whole worksheets; the others
-                            ' are named ranges.
-                            If Rs.Fields("TABLE_NAME").Value.ToString.Substring(Rs.Fields("TABLE_NAME").Value.ToString.Length - 1, 1) = "$" Then
+                            ' Only schema entries ending in "$" (or "$'" when the name is quoted)
+                            ' are whole worksheets; the others are named ranges.
+                            If Rs.Fields("TABLE_NAME").Value.ToString.EndsWith("$") OrElse Rs.Fields("TABLE_NAME").Value.ToString.EndsWith("$'") Then
                                 cmbChonFile.Items.Add(Rs.Fields("TABLE_NAME").Value)
                             End If
                         End If
@@ -64,7 +64,11 @@ Public Class lorlaVia_CheckMonHoc_TheoBoMon
                     If cmbChonFile.Items.Count > 0 Then
                         cmbChonFile.SelectedIndex = 0
                     End If
-                Catch
+                Catch ex As Exception
+                    Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Finally
+                    If Rs.State <> 0 Then Rs.Close()
+                    If Cn.State <> 0 Then Cn.Close()
                 End Try
             End If
             Me.Cursor = Cursors.Default
@@ -81,13 +85,15 @@ Public Class lorlaVia_CheckMonHoc_TheoBoMon
                     ' Hoc_phan headers to match the grid.
                     Dim strConn As String = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source=" & xlsFileName & ";" & "Extended Properties=""Excel 8.0;HDR=YES;"""
                     Dim MyConnection As OleDbConnection = New OleDbConnection(strConn)
-                    ' The sheet name ends in "$", so it must be bracketed to be used as a table
+                    ' The sheet name contains "$", so it must be bracketed to be used as a table
                     ' name.
                     Dim DataAdapter As OleDbDataAdapter = New OleDbDataAdapter("SELECT * FROM [" & cmbChonFile.Text & "]", MyConnection)
                     Dim tbl As DataTable = New DataTable
                     DataAdapter.Fill(tbl)
                     dv_Exell = tbl.DefaultView
-                Catch
+                Catch ex As Exception
+                    dv_Exell = Nothing
+                    Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End Try
             End If
             Me.Cursor = Cursors.Default
@@ -123,6 +129,7 @@ Public Class lorlaVia_CheckMonHoc_TheoBoMon
             grdMonHoc.DataSource = mdv_mon_CSDL
             grdMonTuExell.DataSource = dv_Exell
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -132,13 +139,15 @@ Public Class lorlaVia_CheckMonHoc_TheoBoMon
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
-            ExportDataTableToExcel(grdMonHoc.DataSource.table)
+            ExportDataTableToExcel(CType(grdMonHoc.DataSource, DataView).ToTable())
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim mtb As DataTable = dv_Exell.Table.Copy
+        If dv_Exell Is Nothing Then Exit Sub
+        Dim mtb As DataTable = dv_Exell.ToTable()
         ExportDataTableToExcel(mtb)
     End Sub
 

@@ -59,7 +59,16 @@ Namespace ADODB
 
         Friend Sub New(table As DataTable)
             Me.Table = table
+            _open = True
         End Sub
+
+        Private _open As Boolean
+        ''' <summary>1 (adStateOpen) from OpenSchema until Close, else 0.</summary>
+        Public ReadOnly Property State As Integer
+            Get
+                Return If(_open, 1, 0)
+            End Get
+        End Property
 
         Public ReadOnly Property Fields As New Fields(Me)
 
@@ -99,6 +108,7 @@ Namespace ADODB
         Public Sub Close()
             Table = New DataTable()
             _pos = 0
+            _open = False
         End Sub
     End Class
 
