@@ -124,6 +124,28 @@ Public Class ExamRoomDivisionTests
         End Try
     End Sub
 
+    ' The focused subject divided into one room: the room takes every candidate, numbered by class and name.
+    <Fact>
+    Public Sub DividesTheFocusedSubjectIntoOneRoom_PlacingItsCandidates()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dot = Data(year)
+        Try
+            Using frm = Open(year, dot)
+                DirectoryScreenTests.Steps(Sub()
+                                               frm.mneChiaPhongTheoSoPhong.PerformClick()
+                                               Dim until = Date.Now.AddSeconds(20)
+                                               While IsDBNull(Connect.ExecuteScalar("SELECT MAX(Ten_lop_hps) FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & dot)) AndAlso Date.Now < until
+                                                   Application.DoEvents()
+                                               End While
+                                           End Sub, "Yes,OK=1")
+            End Using
+            Assert.Equal("P 1:3", Rooms(dot))
+            Assert.Equal({"P 1/ER-SV1:001", "P 1/ER-SV2:002", "P 1/ER-SV3:003"}, Placed(dot))
+        Finally
+            Remove(dot)
+        End Try
+    End Sub
+
     ' The list's filters: students barred from the subject left out of its total; only subjects with a room below the typed size.
     <Fact>
     Public Sub FiltersTheBarredStudentsAndTheSubjectsWithASmallerRoom()
