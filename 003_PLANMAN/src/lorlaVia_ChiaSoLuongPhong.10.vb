@@ -93,11 +93,12 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                         ESSConnect.Connect.Execute(String.Join(vbCrLf, listQue))
                     End If
                     ESSConnect.Connect.Execute(" UPDATE TCT_DotThi_DuKienMoPhong SET isGen = 0 WHERE ID_dot_thi_du_kien = " & drMon("ID_dot_thi_du_kien"))
-                    ' The ID is recorded only after both statements succeed. A failure here skips
-                    ' to the next subject without stopping the run.
+                    ' The ID is recorded only after both statements succeed. A failure here is
+                    ' shown and the run goes on to the next subject.
                     mLstTOChucThi.Add(drMon("ID_dot_thi_du_kien"))
                     SaveLog(701037, LoaiSuKien.Xoa, gobjUser.FullName & " thu hồi tổ chức thi " & drMon("Ten_mon"))
                 Catch ex As Exception
+                    MessageBox.Show("Môn " & drMon("Ten_mon") & ": " & ex.Message)
                 End Try
 TiepTheoMon:
             Next
