@@ -250,6 +250,26 @@ Public Class ScreenAuditTests
             DropExamTerm(ids)
         End Try
     End Sub
+    ' The class of a subject whose planned rooms are locked in this period is not deleted.
+    <Fact>
+    Public Sub ChonDoiTuongThi_KeepsTheClassOfASubjectLockedInThisPeriod()
+        ' another period first, so that this one is not period 1
+        Dim other = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi) VALUES (1, N'1900-1901', N'0', 1)")
+        Dim ids = NewExamTerm()
+        Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, ID_lop_tc, So_tin_chi) VALUES (" & ids(5) & ", 990211, " & ids(4) & ", 3)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, isLock) VALUES (" & ids(5) & ", N'990211', 0, 0, 1)")
+        Try
+            OpenExamSubjects(ids, "Yes",
+                Sub(d)
+                    d.grvDanhSach.FocusedRowHandle = RowOf(d.grvDanhSach, "ID_lop_tc", ids(4))
+                    CatalogueScreenTests.PressCell(d.grvDanhSach, d.GridColumn19)
+                    Assert.Equal("XT-02", ClassesInPeriod(ids(5)))
+                End Sub)
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & ids(5) & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & other)
+            DropExamTerm(ids)
+        End Try
+    End Sub
     ' Three students of a class (AU-SV1..3) for the exam-room screens.
     Private Shared Function NewStudents() As Integer
         Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop) VALUES (N'AU-LOP')")
@@ -563,6 +583,47 @@ Public Class ScreenAuditTests
         Finally
             Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv = N'00000000-0000-0000-0000-0000000000c1'" & vbCrLf & "DELETE FROM STU_DanhSach WHERE ID_sv = N'00000000-0000-0000-0000-0000000000c1'" & vbCrLf &
                             "DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'00000000-0000-0000-0000-0000000000c1'" & vbCrLf & "DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc2 & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc2)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+    ' With one seat left in the picked class and two students ticked, the move (answered Yes) takes only one.
+    <Fact>
+    Public Sub ChonLopTinChi_MovesNoMoreTickedStudentsThanThePickedClassHasSeats()
+        Dim ids = TimetableGridTests.MakePlan(2094)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim tc2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt, So_sv_max) VALUES (" & tc(2) & ", N'TKB-TC.2', N'" & ids(4) & "', 2, 0, 0, 0, 1)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (" & tc2 & ", 3, 5, 3, 1, 2, 2094, 2094, '2094-09-06', '2094-09-13')")
+        For Each n In {"1", "2"}
+            Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'00000000-0000-0000-0000-0000000000d" & n & "', N'CS-SV" & n & "', N'Sinh viên " & n & "')" & vbCrLf &
+                            "INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'00000000-0000-0000-0000-0000000000d" & n & "', " & ids(4) & ", 0)" & vbCrLf &
+                            "INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky, Rut_bot_hoc_phan, Chuyen_nganh2) VALUES (N'00000000-0000-0000-0000-0000000000d" & n & "', " & tc(3) & ", 1, 0, 0, 0)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim c = TryCast(f, lorlaVia_ChonLopTinChi)
+                                                              If c IsNot Nothing Then
+                                                                  c.GridView1.SetRowCellValue(Enumerable.Range(0, c.GridView1.RowCount).First(Function(r) Equals(c.GridView1.GetRowCellValue(r, "ID_lop_tc"), tc2)), "Chon", True)
+                                                                  c.btnChon.PerformClick()
+                                                                  Return True
+                                                              End If
+                                                              If Not f.Controls.OfType(Of TextBox)().Any() Then Return False
+                                                              f.Controls.OfType(Of TextBox)().First().Text = "2"
+                                                              f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                                                              Return True
+                                                          End Function),
+                  frm As New frmXepThoiKhoaBieu_DonGian_DanhSachSinhVien(tc(0), tc(2), tc(3), "TKB-TC.1")
+                frm.Show()
+                frm.grvDanhSach.SetRowCellValue(RowOf(frm.grvDanhSach, "Ma_sv", "CS-SV1"), "Chon", True)
+                frm.grvDanhSach.SetRowCellValue(RowOf(frm.grvDanhSach, "Ma_sv", "CS-SV2"), "Chon", True)
+                frm.mnChuyenLop.PerformClick()
+            End Using
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & tc2)))
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv IN (N'00000000-0000-0000-0000-0000000000d1', N'00000000-0000-0000-0000-0000000000d2')" & vbCrLf & "DELETE FROM STU_DanhSach WHERE ID_sv IN (N'00000000-0000-0000-0000-0000000000d1', N'00000000-0000-0000-0000-0000000000d2')" & vbCrLf &
+                            "DELETE FROM STU_HoSoSinhVien WHERE ID_sv IN (N'00000000-0000-0000-0000-0000000000d1', N'00000000-0000-0000-0000-0000000000d2')" & vbCrLf & "DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc2 & vbCrLf &
                             "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc2)
             TimetableScreenTests.DropCreditClass(tc)
             TimetableGridTests.DropPlan(ids)
