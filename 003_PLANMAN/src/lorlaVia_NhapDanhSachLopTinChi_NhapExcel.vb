@@ -68,20 +68,22 @@ Public Class lorlaVia_NhapDanhSachLopTinChi_NhapExcel
                         Do Until oRS.EOF
                             'check if it is a sheet
                             If oRS.Fields("TABLE_NAME").Value.ToString.Length > 0 Then
-                                ' Only table names ending in "$" are listed, because the Jet Excel
-                                ' provider gives worksheets that suffix.
-                                If oRS.Fields("TABLE_NAME").Value.ToString.Substring(oRS.Fields("TABLE_NAME").Value.ToString.Length - 1, 1) = "$" Then
+                                ' Only table names ending in "$" (or "$'" when the name is quoted)
+                                ' are listed, because the Jet Excel provider gives worksheets that suffix.
+                                If oRS.Fields("TABLE_NAME").Value.ToString.EndsWith("$") OrElse oRS.Fields("TABLE_NAME").Value.ToString.EndsWith("$'") Then
                                     cmbChonFile.Items.Add(oRS.Fields("TABLE_NAME").Value)
                                 End If
                             End If
                             oRS.MoveNext()
                         Loop
                         oRS.Close()
+                        oConn.Close()
                         Loader = True
                         If cmbChonFile.Items.Count > 0 Then
                             cmbChonFile.SelectedIndex = 0
                         End If
-                    Catch
+                    Catch ex As Exception
+                        Call mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     End Try
             End Select
             Me.Cursor = Cursors.Default
