@@ -73,8 +73,7 @@ Partial Public Class frmXepLichThuCong_New_List
                              So_tiet As Integer) As String
         Dim idSuKien As Integer = ID
         If Locked Then
-            mdlMsg.Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-            Return ""
+            Return "Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học."
         End If
         ' The event in mListSuKien is edited in place, and the copy taken next is the only record
         ' of its earlier state.
@@ -83,6 +82,9 @@ Partial Public Class frmXepLichThuCong_New_List
         If Not IsNothing(objSuKien) Then
             Dim Tu_tuan_temp As Integer = objSuKien.Tu_tuan
             Dim Den_tuan_temp As Integer = objSuKien.Den_tuan
+            Dim Tu_tuan_trong_dot_temp As Integer = objSuKien.Tu_tuan_trong_dot
+            Dim Den_tuan_trong_dot_temp As Integer = objSuKien.Den_tuan_trong_dot
+            Dim So_tiet_temp As Integer = objSuKien.So_tiet
 
             'Thay đổi trong database Su_kien
             objSuKien.Tu_tuan = Tu_tuan
@@ -100,14 +102,20 @@ Partial Public Class frmXepLichThuCong_New_List
                 ''Thông báo lỗi
                 objSuKien.Tu_tuan = Tu_tuan_temp
                 objSuKien.Den_tuan = Den_tuan_temp
+                objSuKien.Tu_tuan_trong_dot = Tu_tuan_trong_dot_temp
+                objSuKien.Den_tuan_trong_dot = Den_tuan_trong_dot_temp
+                objSuKien.So_tiet = So_tiet_temp
                 mbllThoiKhoaBieu.bllSuKienTinChi.ConvertToTuanInDB(objSuKien)
-                Return "Giáo viên " & objSuKien.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & objSuKien.Den_tuan
+                Return "Giáo viên " & objSuKien.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             ElseIf isTrungLichPhongHoc(objSuKien, objSuKien.Thu, objSuKien.Tiet, objSuKien.Tu_tuan, objSuKien.Den_tuan) Then
                 ''Thông báo lỗi
                 objSuKien.Tu_tuan = Tu_tuan_temp
                 objSuKien.Den_tuan = Den_tuan_temp
+                objSuKien.Tu_tuan_trong_dot = Tu_tuan_trong_dot_temp
+                objSuKien.Den_tuan_trong_dot = Den_tuan_trong_dot_temp
+                objSuKien.So_tiet = So_tiet_temp
                 mbllThoiKhoaBieu.bllSuKienTinChi.ConvertToTuanInDB(objSuKien)
-                Return "Phòng học " & objSuKien.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & objSuKien.Den_tuan
+                Return "Phòng học " & objSuKien.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             Else
                 ' Only a change with no clash is saved, and only then is the earlier copy added to
                 ' the change list with its description.
