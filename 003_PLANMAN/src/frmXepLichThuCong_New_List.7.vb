@@ -64,6 +64,8 @@ Partial Public Class frmXepLichThuCong_New_List
                 crdSuKien_FocusedRowChanged(Nothing, Nothing)
             End If
         Catch ex As Exception
+            loader = True
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
         End Try
     End Sub
@@ -260,8 +262,8 @@ Partial Public Class frmXepLichThuCong_New_List
     Private Sub grvLichDaoTao_MouseMove(sender As Object, e As MouseEventArgs) Handles grvLichDaoTao.MouseMove
         Try
             Dim view As DevExpress.XtraGrid.Views.Grid.GridView = TryCast(sender, DevExpress.XtraGrid.Views.Grid.GridView)
-            ' Outside a cell, info.Column is Nothing and the lookup throws. The empty Catch then
-            ' leaves the current tooltip showing.
+            ' Outside a cell, info.Column is Nothing and the lookup throws. The Catch then
+            ' clears the tooltip.
             Dim info As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo = view.CalcHitInfo(New Point(e.X, e.Y))
             If Not IsNothing(info) Then
                 Dim TrungNhau As String = grvLichDaoTao.GetRowCellValue(info.RowHandle, info.Column.FieldName.ToString + "_hide").ToString
@@ -303,6 +305,7 @@ Partial Public Class frmXepLichThuCong_New_List
 
             End If
         Catch ex As Exception
+            If String.Empty <> ttTKB.GetToolTip(grcLichDaoTao) Then ttTKB.SetToolTip(grcLichDaoTao, String.Empty)
         End Try
     End Sub
     ''' <summary>
