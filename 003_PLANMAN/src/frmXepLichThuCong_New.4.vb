@@ -138,8 +138,8 @@ Partial Public Class frmXepLichThuCong_New
             Dim hitInfo As GridHitInfo = view.CalcHitInfo(New Point(e.X, e.Y))
             If Not IsNothing(hitInfo) Then
                 ' Tooltip precedence matches the cell colours: teacher conflict first, then room,
-                ' then period limit. Hovering outside a data cell throws here and the Catch leaves
-                ' the tooltip as it was.
+                ' then period limit. Hovering outside a data cell throws here and the Catch clears
+                ' the tooltip.
                 Dim _check As String = grvTKB.GetRowCellValue(hitInfo.RowHandle, hitInfo.Column.FieldName.Replace("_show", "")).ToString
                 If _check.ToLower = "true" Then
                     Dim _message = ("Trùng lịch giáo viên.")
@@ -175,7 +175,7 @@ Partial Public Class frmXepLichThuCong_New
                 End If
             End If
         Catch ex As Exception
-
+            If String.Empty <> ttTKB.GetToolTip(grcTKB) Then ttTKB.SetToolTip(grcTKB, String.Empty)
         End Try
 
     End Sub
