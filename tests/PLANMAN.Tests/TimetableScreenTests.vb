@@ -235,4 +235,35 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
+    ' The manual credit timetable (frmXepLichThuCong_New_List, opened from frmXepThoiKhoaBieuTinChi's list): another class in
+    ' the same room on Thursday, periods 1-3, of the same weeks marks a room clash on those cells only, not on every cell.
+    <Fact>
+    Public Sub XepLichThuCongList_MarksARoomClashOnlyOnTheOtherSessionsDayAndPeriods()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & tc(0) & ", " & tc(1) & ", N'TKB-TC2')")
+        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc & ", N'TKB-TC.2', N'" & ids(4) & "', 2, 0, 0, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & ltc & ", 3, 0, 3, 1, 2, 2030, 2030, " & tc(4) & ", '2030-09-06', '2030-09-13')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(),
+                  frm As New frmXepLichThuCong_New_List(New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 1, 2, 1, False), Nothing, 0, ids(1))
+                frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tuan_thu = 1
+                frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = 2 : frm.Quyen = mdlCommon.CheckQuyen(70102)
+                frm.Show()
+                frm.grvSuKien.FocusedRowHandle = 0
+                Dim t = CType(frm.grcTKB.DataSource, DataTable)
+                Assert.True(CBool(t.Rows(2)("Thu_3_checkphong")))
+                Assert.Equal(3, t.Rows.Cast(Of DataRow)().Sum(Function(r) Enumerable.Range(0, 7).Count(Function(d) CBool(r("Thu_" & d & "_checkphong")))))
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ltc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & mtc)
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
