@@ -236,34 +236,74 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
-    ' The manual credit timetable (frmXepLichThuCong_New_List, opened from frmXepThoiKhoaBieuTinChi's list): another class in
-    ' the same room on Thursday, periods 1-3, of the same weeks marks a room clash on those cells only, not on every cell.
+    ' A second class of tc's period in tc's room on day thu, periods 1-3, weeks w1-w2 (dates d1-d2); returns its subject of
+    ' the period and class.
+    Private Shared Function AddClassInTheRoom(ids As Integer(), tc As Integer(), thu As Integer, w1 As Integer, w2 As Integer, d1 As String, d2 As String) As Integer()
+        Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & tc(0) & ", " & tc(1) & ", N'TKB-TC2')")
+        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc & ", N'TKB-TC.2', N'" & ids(4) & "', 2, 0, 0, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & ltc & ", " & thu & ", 0, 3, " & w1 & ", " & w2 & ", 2030, 2030, " & tc(4) & ", '" & d1 & "', '" & d2 & "')")
+        Return {mtc, ltc}
+    End Function
+
+    ' The manual credit timetable (frmXepLichThuCong_New_List, opened from frmXepThoiKhoaBieuTinChi's list) on tc's period.
+    Private Shared Function ShowXepLichList(ids As Integer(), tc As Integer(), bll As ESS.Bussines.ThoiKhoaBieu_OISP) As frmXepLichThuCong_New_List
+        Dim frm As New frmXepLichThuCong_New_List(bll, Nothing, 0, ids(1))
+        frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tuan_thu = 1
+        frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = 2 : frm.Quyen = mdlCommon.CheckQuyen(70102)
+        frm.Show()
+        frm.grvSuKien.FocusedRowHandle = 0
+        Return frm
+    End Function
+
+    Private Shared Sub DropXepLich(ids As Integer(), tc As Integer(), other As Integer())
+        Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & other(1))
+        Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & other(1))
+        Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & other(0))
+        DropCreditClass(tc)
+        TimetableGridTests.DropPlan(ids)
+    End Sub
+
+    ' Another class in the same room on Thursday, periods 1-3, of the same weeks marks a room clash on those cells only.
     <Fact>
     Public Sub XepLichThuCongList_MarksARoomClashOnlyOnTheOtherSessionsDayAndPeriods()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = MakeCreditClass(ids)
-        Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & tc(0) & ", " & tc(1) & ", N'TKB-TC2')")
-        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc & ", N'TKB-TC.2', N'" & ids(4) & "', 2, 0, 0, 0)")
-        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & ltc & ", 3, 0, 3, 1, 2, 2030, 2030, " & tc(4) & ", '2030-09-06', '2030-09-13')")
+        Dim other = AddClassInTheRoom(ids, tc, 3, 1, 2, "2030-09-06", "2030-09-13")
         Try
             Assert.True(Program.SignIn("admin"))
-            Using answer As New TimetableGridTests.Modals(),
-                  frm As New frmXepLichThuCong_New_List(New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 1, 2, 1, False), Nothing, 0, ids(1))
-                frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tuan_thu = 1
-                frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = 2 : frm.Quyen = mdlCommon.CheckQuyen(70102)
-                frm.Show()
-                frm.grvSuKien.FocusedRowHandle = 0
+            Using answer As New TimetableGridTests.Modals(), frm = ShowXepLichList(ids, tc, New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 1, 2, 1, False))
                 Dim t = CType(frm.grcTKB.DataSource, DataTable)
                 Assert.True(CBool(t.Rows(2)("Thu_3_checkphong")))
                 Assert.Equal(3, t.Rows.Cast(Of DataRow)().Sum(Function(r) Enumerable.Range(0, 7).Count(Function(d) CBool(r("Thu_" & d & "_checkphong")))))
                 Assert.Empty(answer.Seen)
             End Using
         Finally
-            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ltc)
-            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc)
-            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & mtc)
-            DropCreditClass(tc)
-            TimetableGridTests.DropPlan(ids)
+            DropXepLich(ids, tc, other)
+        End Try
+    End Sub
+
+    ' Stretching the session (week 1 only) to week 2, where the other class holds its room and periods, is refused and the
+    ' session keeps week 1, also in memory, where the next save would take it from; on a locked schedule an edit is undone.
+    <Fact>
+    Public Sub XepLichThuCongList_ARefusedWeekChangeLeavesTheSessionAsItWas()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_tuan = 1, Den_ngay = '2030-09-04' WHERE ID_lop_tc = " & tc(3))
+        Dim other = AddClassInTheRoom(ids, tc, 1, 2, 2, "2030-09-11", "2030-09-11")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim bll As New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 1, 2, 1, False)
+            Using answer As New TimetableGridTests.Modals(), frm = ShowXepLichList(ids, tc, bll)
+                Dim sk = bll.listSuKien.Single(Function(x) x.ID_lop_tc = tc(3))
+                frm.grvSuKien.SetRowCellValue(0, "Den_tuan", 2)
+                Assert.Equal("1 1 1", sk.Den_tuan & " " & sk.Den_tuan_trong_dot & " " & CStr(frm.grvSuKien.GetRowCellValue(0, "Den_tuan")))
+                frm.Locked = True
+                frm.grvSuKien.SetRowCellValue(0, "So_tiet", 4)
+                Assert.Equal("3 3", sk.So_tiet & " " & CStr(frm.grvSuKien.GetRowCellValue(0, "So_tiet")))
+                Assert.Equal(2, answer.Seen.Count)
+            End Using
+        Finally
+            DropXepLich(ids, tc, other)
         End Try
     End Sub
 End Class
