@@ -192,7 +192,7 @@ Public Class frmPhanGiaoVienTKB
                     Drop = True
                     ' The drop handler reads the teacher from the ID_cb and Ho_ten fields set
                     ' above, not from this "ID_cb-Ho_ten" payload.
-                    Me.DoDragDrop(ID_cb.ToString & "-" & Ho_ten.ToString(), DragDropEffects.Copy)
+                    If Me.DoDragDrop(ID_cb.ToString & "-" & Ho_ten.ToString(), DragDropEffects.Copy) = DragDropEffects.None Then Drop = False
                 Else
                     Return
                 End If
@@ -217,11 +217,11 @@ Public Class frmPhanGiaoVienTKB
                 fgLop.Item(hti.Row, "ID_cb") = ID_cb
                 fgLop.Item(hti.Row, "Ho_ten") = Ho_ten
                 _us4.Phan_Giaovien(ID_cb, Ho_ten, ID_Lop)
-                Drop = False
             Else
                 Thongbao("Trùng lịch giáo viên không thể xếp được", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         End If
+        Drop = False
     End Sub
     Private Sub fgLop_DragOver(sender As Object, e As DragEventArgs) Handles fgLop.DragOver
         ' Copy is allowed anywhere over the grid. Whether the drop is valid is decided only in
