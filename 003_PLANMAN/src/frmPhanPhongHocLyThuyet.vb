@@ -408,7 +408,7 @@ Public Class frmPhanPhongHocLyThuyet
                     ' DragDrop acts only while this is True, which ignores drops that did not
                     ' start from the room grid.
                     Drop = True
-                    Me.DoDragDrop(ID_phong.ToString & "-" & Ten_phong.ToString, DragDropEffects.Copy)
+                    If Me.DoDragDrop(ID_phong.ToString & "-" & Ten_phong.ToString, DragDropEffects.Copy) = DragDropEffects.None Then Drop = False
                 End If
             End If
         Catch ex As Exception
@@ -429,9 +429,9 @@ Public Class frmPhanPhongHocLyThuyet
             If ValidateTrungPhong(ID_phong) AndAlso ValidateSoSinhVien(So_sv, Suc_chua) Then
                 fgLop.Item(th.Row, "ID_phong") = ID_phong
                 fgLop.Item(th.Row, "Ten_phong") = Ten_phong
-                Drop = False
             End If
         End If
+        Drop = False
     End Sub
 
     Private Sub fgLop_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fgLop.DragOver
