@@ -484,7 +484,7 @@ Public Class frmPhanPhongHocThucHanh
                             Ten_phong = fgPhongHoc(dndMouseDownRow, "Ten_phong")
                             Suc_chua = fgPhongHoc(dndMouseDownRow, "Suc_chua")
                             Drop = True
-                            DoDragDrop(ID_phong.ToString + "-" + Ten_phong.ToString, DragDropEffects.Copy)
+                            If DoDragDrop(ID_phong.ToString + "-" + Ten_phong.ToString, DragDropEffects.Copy) = DragDropEffects.None Then Drop = False
                         End If
                     End If
                 End If
@@ -505,12 +505,10 @@ Public Class frmPhanPhongHocThucHanh
                 If ValidateSoSinhVien(So_sv, Suc_chua) Then
                     fgTop(hti.Row, "ID_phong") = ID_phong
                     fgTop(hti.Row, "Ten_phong") = Ten_phong
-                    ' Drop stays set when a prompt is declined, so the same room can be dropped
-                    ' again.
-                    Drop = False
                 End If
             End If
         End If
+        Drop = False
     End Sub
 
     Private Sub fgLop_DragOver(sender As Object, e As DragEventArgs) Handles fgTop.DragOver
