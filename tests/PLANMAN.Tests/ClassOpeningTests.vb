@@ -669,4 +669,21 @@ Public Class ClassOpeningTests
             Drop(d)
         End Try
     End Sub
+    ' Periods 0-2 of weeks 1-2 against periods 2-4 of week 1 share one period of one week, whichever class is scanned.
+    <Fact>
+    Public Sub DuBaoTrungLich_CountsOnlyThePeriodsAndWeeksThatOverlap()
+        Dim d = Make()
+        Students(d)
+        Dim l2 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & d(1)(2) & ", N'TKB-TC.2', N'', 2, 0, 0, 0) SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & l2 & ", 1, 2, 3, 1, 1)")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Duyet, Huy_dang_ky) VALUES (N'" & Sv1 & "', " & l2 & ", 1, 0)")
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f) Yes(New List(Of String), f)), frm = Open(d)
+                frm.btnDuBaoTrungLichChoSinhVien.PerformClick()
+            End Using
+            Assert.Equal({"Kq: 1/6", "Kq: 1/3"}, Connect.SelectTable("SELECT Ket_qua FROM Plan_QuetLichSinhVien WHERE ID_sv = N'" & Sv1 & "' ORDER BY ID_lop_tc").Rows.Cast(Of DataRow)().Select(Function(r) Text.RegularExpressions.Regex.Match(CStr(r(0)), "Kq: \d+/\d+").Value))
+        Finally
+            Drop(d)
+        End Try
+    End Sub
 End Class
