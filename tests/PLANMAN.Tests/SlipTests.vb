@@ -175,6 +175,44 @@ Public Class SlipTests
         End Try
     End Sub
 
+    ' Menu 210: a room given to a practice group and saved, then cleared (Delete on its "Tên phòng" cell) and saved again
+    ' without reloading, loses its saved record.
+    <Fact>
+    Public Sub PhanPhongHocThucHanh_ARoomSavedThenClearedBeforeAReload_LosesItsRecord()
+        Const namHoc As String = "2077-2078"
+        Dim idKh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLoai = Id("INSERT INTO dmLoaiPhong (Ten_loai_phong, Thuc_hanh) VALUES (N'Phòng máy SL2', 1)")
+        Dim idPhong = Id("INSERT INTO dmPhongHoc (So_phong, Suc_chua, ID_loai_phong) VALUES (N'SL-TH2', 30, " & idLoai & ")")
+        Dim idLop = Id("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, Ra_truong) VALUES (N'SL-LOP4', 25, 0, 0)")
+        Dim idMon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M3', N'Môn thực hành SL3')")
+        Dim idKhMon = Id("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_hanh, So_top) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 15, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using answer = PlanTests.OnModal(seen), frm As New frmPhanPhongHocThucHanh()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = idKh
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbCa_hoc.SelectedIndex = 0
+                frm.cmdPhanphongTuDong.PerformClick()
+                frm.cmdSave.PerformClick()
+                Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon = " & idKhMon)))
+                DeleteOn(frm.fgTop, 1, "Ten_phong")
+                frm.cmdSave.PerformClick()
+            End Using
+            Assert.Equal(3, seen.Count)
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon = " & idKhMon)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhanPhongThucHanh WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM dmLoaiPhong WHERE ID_loai_phong = " & idLoai)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
     ' Delete pressed in a flex grid with the selection on the cell (row r) of column name.
     Private Shared Sub DeleteOn(fg As C1.Win.C1FlexGrid.C1FlexGrid, r As Integer, name As String)
         fg.Select(r, fg.Cols(name).Index)
