@@ -35,6 +35,17 @@ Public Class SubjectTests
         End Try
     End Sub
 
+    ' Closed by its close box after typing, the subject dialog tells its caller that nothing was accepted.
+    <Fact>
+    Public Sub MonHoc_ClosedByItsCloseBox_AcceptsNothing()
+        Assert.True(Program.SignIn("admin"))
+        Using frm As New frmMonHoc(),
+              answer = PlanTests.OnModal(New List(Of String), Sub(d) frm.txtKy_hieu.Text = "MH-BO")
+            frm.ShowDialog(0)
+            Assert.True(frm.Thoat)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub LopList_DeletesAClass_AndGraduatesTheListedOnes_AndTakesThemBack()
         Dim idHe = CInt(Connect.ExecuteScalar("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ lớp thử') SELECT @@IDENTITY"))
