@@ -162,9 +162,9 @@ LEFT JOIN PLAN_GiaoVien gv ON e.ID_cb = gv.ID_cb
                 mWorkBook_Model.LoadFromStream(memoryStream)
 
                 Dim wstmp As Worksheet = mWorkBook_Model.Worksheets(0)
-                ' Class names become sheet names, so they must be unique within the result and
-                ' valid as Excel sheet names, or the copy fails.
-                wstmp.Name = r("Ten_lop").ToString
+                ' Class names become sheet names, adjusted to valid names unique within the
+                ' result.
+                wstmp.Name = TenSheetHopLe(r("Ten_lop").ToString, mWorkBook_Temp)
                 mWorkBook_Temp.Worksheets.AddCopy(wstmp)
 
                 memoryStream.Close()
