@@ -146,6 +146,7 @@ Public Class CreditTimetableReportTests
     <InlineData("btnInTheoLop", "1", "Lớp: TKB-L1", "TKB-TC | Môn tín chỉ TKB | TKB-L1 | TKB-TC.1 | LT  | 1 | CS-G | GV-G | Giảng | 3 | 3 | 123--- | P-TKB | 12")>
     <InlineData("btnInTkbTheoNgay", "04/09/2029", "Kiểm Tra Thực Hiện Giảng Dạy", "P-TKB | 12---- | GV-G | Nguyễn Văn Giảng | TKB-TC | Môn tín chỉ TKB | TKB-TC.1")>
     <InlineData("btnInLichTuNgayDenNgay", "03/09/2029;16/09/2029", "Từ ngày: 03/09/2029 đến ngày: 16/09/2029", "TKB-TC | Môn tín chỉ TKB | TKB-L1 | TKB-TC.1 | 1 | LT  | CS-G | GV-G | Giảng | 3 | 3 | 123--- | P-TKB | 12")>
+    <InlineData("btnInLichTuNgayDenNgay", "05/09/2029;11/09/2029", "Từ ngày: 05/09/2029 đến ngày: 11/09/2029", "TKB-TC | Môn tín chỉ TKB | TKB-L1 | TKB-TC.1")>
     <InlineData("btnInTheoPhong", "", "Phòng: P-TKB", "TKB-TC | Môn tín chỉ TKB | TKB-L1 | TKB-TC.1 | LT  | CS-G | GV-G | Giảng | 3 | 3 | 123--- | P-TKB | 12")>
     <InlineData("btnInTheoGiaoVien", "1", "Giáo viên: Nguyễn Văn Giảng -Mã cán bộ: GV-G -Khoa Kỹ thuật G", "TKB-TC | Môn tín chỉ TKB | TKB-L1 | TKB-TC.1 | LT  | CS-G | GV-G | Giảng | 3 | 3 | 123--- | P-TKB | 12")>
     <InlineData("btnInTheoLopVALLALIN", "", "LỚP TKB-L1 HỆ HỆ THỬ TKB NGÀNH MẠNG MÁY TÍNH G | Số 1 phố G", "TKB-TC | Môn tín chỉ TKB | 3 | TKB-TC.1 | CS-G | 04/09/2029 | 11/09/2029 | Nguyễn Văn Giảng | 0900")>
