@@ -61,9 +61,10 @@ Public Class CreditTimetableReportTests
     ' Opens the screen on the test's period and week 1, chooses its level, faculty, major, intake, class and department,
     ' presses the print item and answers its dialogs (the lists tick the test's room or lecturer, inputs are typed in turn,
     ' the date range is the term, a save dialog gets a file); returns the texts of the preview or of the file written.
-    Private Shared Function Print(item As String, inputs As String) As String
+    Private Shared Function Print(item As String, inputs As String, Optional more As Action(Of Integer(), String) = Nothing) As String
         Dim ids As Integer() = Nothing, tc As Integer() = Nothing, gv As String = Nothing
         Dim d = MakeData(ids, tc, gv)
+        If more IsNot Nothing Then more(tc, gv)
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Dim files = Enumerable.Range(0, 21).Select(Function(i) IO.Path.Combine(Application.StartupPath, "temp" & i & ".xls")).Concat({IO.Path.Combine(IO.Path.GetTempPath(), "tkb-g-" & Guid.NewGuid().ToString("N") & ".xlsx")}).ToList()
         Try
@@ -171,6 +172,23 @@ Public Class CreditTimetableReportTests
         Dim texts = Print(item, inputs)
         Assert.Contains(title, texts)
         Assert.Contains(row, texts)
+    End Sub
+
+    ' A second lecturer takes week 2 of the session (same section, day, periods and room): each lecturer's row shows his own week.
+    <Fact>
+    Public Sub InTheoLop_ShowsEachLecturerOnlyTheWeeksHeTeaches()
+        Dim gv2 = Guid.NewGuid().ToString()
+        Try
+            Dim texts = Print("btnInTheoLop", "1", Sub(tc, gv)
+                                                       Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv2 & "', N'GV-H', N'Trần Văn Hai')")
+                                                       Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay, ID_cb, Loai_tiet) SELECT ID_lop_tc, Thu, Tiet, So_tiet, 2, 2, Tu_nam, Den_nam, ID_phong, Den_ngay, Den_ngay, N'" & gv2 & "', Loai_tiet FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))
+                                                       Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_tuan = 1, Den_ngay = Tu_ngay WHERE ID_cb = N'" & gv & "'")
+                                                   End Sub)
+            Assert.Contains("GV-G | Giảng | 3 | 3 | 123--- | P-TKB | 1-", texts)
+            Assert.Contains("GV-H | Hai | 3 | 3 | 123--- | P-TKB | -2", texts)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv2 & "'")
+        End Try
     End Sub
 
     Private Shared Function Locked(ky As Integer) As Boolean
