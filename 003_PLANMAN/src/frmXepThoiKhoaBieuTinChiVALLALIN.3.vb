@@ -189,13 +189,14 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
     Private Sub mnChuanHoaBuoiHoc_Click(sender As Object, e As EventArgs) Handles mnChuanHoaBuoiHoc.Click
         Try
             ' Sessions from week x to y and from y to z are merged into one session from x to z;
-            ' errors here are swallowed without a message.
+            ' errors here are shown as a message.
             If DialogResult.Yes = MessageBox.Show("Hệ thống sẽ xử lý những buổi học từ tuần x-> y với buổi học từ tuần y->z thành 1 buổi học từ x->z", "Bạn có muốn tiếp tục?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
                 Dim b As New ESS.Bussines.ThoiKhoaBieu_OISP(mKy_dang_ky, mTu_tuan, mDen_tuan, GetTuanThu(CInt(cmbTuanThu.SelectedValue)), True)
                 b.ChuanHoaMonTinChi()
                 Thongbao("Chuẩn hóa thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub CheckLock(ByVal tKy_dang_ky As Integer)
@@ -248,6 +249,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
             ESSConnect.Connect.Execute(strSQL)
             btnReload_Click(Nothing, Nothing)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
