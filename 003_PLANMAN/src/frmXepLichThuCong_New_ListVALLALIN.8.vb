@@ -280,9 +280,9 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
             objListSuKienBuoiNay = mListSuKien.Where(Function(x) x.ID_lop_tc = objSuKienIdx.ID_lop_tc).ToList
             Dim objCopySuKienBuoiNay As Su_kienModel
             objCopySuKienBuoiNay = objSuKienIdx.Copy
-            ' Buoi_so is the class's session count before the insert. Example: with 3 existing
-            ' sessions the new one gets 3.
-            objCopySuKienBuoiNay.Buoi_so = objListSuKienBuoiNay.Count
+            ' Buoi_so follows the class's session count before the insert. Example: with 3 existing
+            ' sessions the new one gets 4.
+            objCopySuKienBuoiNay.Buoi_so = objListSuKienBuoiNay.Count + 1
             ' Thu and Tiet of -1, together with isXep False, mark the copy as unscheduled. It
             ' keeps the source's week range and site.
             objCopySuKienBuoiNay.Thu = -1
