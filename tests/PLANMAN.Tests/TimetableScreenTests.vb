@@ -306,4 +306,29 @@ Public Class TimetableScreenTests
             DropXepLich(ids, tc, other)
         End Try
     End Sub
+
+    ' The manual list of screen 203 (frmXepLichThuCong_New_ListVALLALIN): Delete on a session's day unplaces it, and the
+    ' class's periods are counted again from each placed session's own weeks and periods (here 3 periods over weeks 1-2).
+    <Fact>
+    Public Sub XepLichThuCongList_DeletingADayRecountsTheClassFromEachSessionsOwnWeeks()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (" & tc(3) & ", 3, 5, 2, 2, 2, 2030, 2030, '2030-09-10', '2030-09-16')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXepLichThuCong_New_ListVALLALIN(New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 2030, 2030, 1, 2, 1, False), Nothing, 0, ids(1)), answer As New TimetableGridTests.Modals()
+                frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tu_nam = 2030 : frm.Den_nam = 2030
+                frm.Tuan_thu = 1 : frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = 2
+                frm.Show()
+                Dim v = frm.grvSuKien
+                v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Tiet")) = "6-7")
+                v.FocusedColumn = v.Columns("Thu")
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcSuKien, {New KeyEventArgs(Keys.Delete)})
+                Assert.Equal({6, 6}, Enumerable.Range(0, v.DataRowCount).Select(Function(i) CInt(v.GetRowCellValue(i, "So_tiet_da_xep"))))
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
