@@ -331,4 +331,39 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    ' Its split ("Ngắt sự kiện này") at a week: the session keeps its weeks up to it and a new one takes the rest; the session's
+    ' last week leaves nothing to split off and is refused.
+    <Fact>
+    Public Sub XepLichThuCongList_SplittingASessionAtItsLastWeekIsRefused()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & ids(0) & ", 3, '2030-09-17', '2030-09-23')")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_tuan = 3, Den_ngay = '2030-09-23' WHERE ID_lop_tc = " & tc(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim week = "3"
+            Using frm As New frmXepLichThuCong_New_ListVALLALIN(New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 2030, 2030, 1, 3, 1, False), Nothing, 0, ids(1)),
+                  answer As New TimetableGridTests.Modals(Function(f)
+                                                             Dim t = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                             If t IsNot Nothing Then t.Text = week
+                                                             Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) "Yes,OK".Split(","c).Contains(x.Text.Replace("&", "")))
+                                                             If b IsNot Nothing Then b.PerformClick()
+                                                             Return b IsNot Nothing
+                                                         End Function)
+                frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tu_nam = 2030 : frm.Den_nam = 2030
+                frm.Tuan_thu = 1 : frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = 3 : frm.Quyen = mdlCommon.CheckQuyen(70102)
+                frm.Show()
+                frm.grvSuKien.FocusedRowHandle = 0
+                frm.btnMnNgatSuKien.PerformClick()
+                Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
+                week = "2"
+                frm.btnMnNgatSuKien.PerformClick()
+                Dim rows = Connect.SelectTable("SELECT Tu_tuan, Den_tuan FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY Tu_tuan").Rows.Cast(Of DataRow)()
+                Assert.Equal({"1-2", "3-3"}, rows.Select(Function(r) r(0) & "-" & r(1)))
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
