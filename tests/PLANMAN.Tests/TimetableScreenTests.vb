@@ -307,8 +307,18 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
-    ' The manual list of screen 203 (frmXepLichThuCong_New_ListVALLALIN): Delete on a session's day unplaces it, and the
-    ' class's periods are counted again from each placed session's own weeks and periods (here 3 periods over weeks 1-2).
+    ' The manual list of screen 203 (frmXepLichThuCong_New_ListVALLALIN) on the credit class's period, weeks 1 to lastWeek,
+    ' as its "Xếp theo danh sách" opens it.
+    Private Shared Function OpenManualList(tc As Integer(), week1 As Integer, lastWeek As Integer) As frmXepLichThuCong_New_ListVALLALIN
+        Dim frm As New frmXepLichThuCong_New_ListVALLALIN(New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 2030, 2030, 1, lastWeek, 1, False), Nothing, 0, week1)
+        frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tu_nam = 2030 : frm.Den_nam = 2030
+        frm.Tuan_thu = 1 : frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = lastWeek : frm.Quyen = mdlCommon.CheckQuyen(70102)
+        frm.Show()
+        Return frm
+    End Function
+
+    ' Its Delete on a session's day unplaces it, and the class's periods are counted again from each placed session's own
+    ' weeks and periods (here 3 periods over weeks 1-2).
     <Fact>
     Public Sub XepLichThuCongList_DeletingADayRecountsTheClassFromEachSessionsOwnWeeks()
         Dim ids = TimetableGridTests.MakePlan(2030)
@@ -316,10 +326,7 @@ Public Class TimetableScreenTests
         Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (" & tc(3) & ", 3, 5, 2, 2, 2, 2030, 2030, '2030-09-10', '2030-09-16')")
         Try
             Assert.True(Program.SignIn("admin"))
-            Using frm As New frmXepLichThuCong_New_ListVALLALIN(New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 2030, 2030, 1, 2, 1, False), Nothing, 0, ids(1)), answer As New TimetableGridTests.Modals()
-                frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tu_nam = 2030 : frm.Den_nam = 2030
-                frm.Tuan_thu = 1 : frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = 2
-                frm.Show()
+            Using answer As New TimetableGridTests.Modals(), frm = OpenManualList(tc, ids(1), 2)
                 Dim v = frm.grvSuKien
                 v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Tiet")) = "6-7")
                 v.FocusedColumn = v.Columns("Thu")
@@ -342,17 +349,13 @@ Public Class TimetableScreenTests
         Try
             Assert.True(Program.SignIn("admin"))
             Dim week = "3"
-            Using frm As New frmXepLichThuCong_New_ListVALLALIN(New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 2030, 2030, 1, 3, 1, False), Nothing, 0, ids(1)),
-                  answer As New TimetableGridTests.Modals(Function(f)
-                                                             Dim t = f.Controls.OfType(Of TextBox)().FirstOrDefault()
-                                                             If t IsNot Nothing Then t.Text = week
-                                                             Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) "Yes,OK".Split(","c).Contains(x.Text.Replace("&", "")))
-                                                             If b IsNot Nothing Then b.PerformClick()
-                                                             Return b IsNot Nothing
-                                                         End Function)
-                frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tu_nam = 2030 : frm.Den_nam = 2030
-                frm.Tuan_thu = 1 : frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = 3 : frm.Quyen = mdlCommon.CheckQuyen(70102)
-                frm.Show()
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim t = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                              If t IsNot Nothing Then t.Text = week
+                                                              Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) "Yes,OK".Split(","c).Contains(x.Text.Replace("&", "")))
+                                                              If b IsNot Nothing Then b.PerformClick()
+                                                              Return b IsNot Nothing
+                                                          End Function), frm = OpenManualList(tc, ids(1), 3)
                 frm.grvSuKien.FocusedRowHandle = 0
                 frm.btnMnNgatSuKien.PerformClick()
                 Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
