@@ -93,7 +93,7 @@ WHERE b.Ky_dang_ky = " & mKy_dang_ky & " AND a.Huy_lop = 0 AND EXISTS (SELECT * 
 
                 DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(lorlaVia_Main, GetType(waitForm), False, False, False)
                 ' Each row is written on its own. An exception ends the loop with its message, and
-                ' the rows already inserted stay in place without a grid reload.
+                ' the rows already inserted stay in place; the grids are reloaded to show them.
                 For i = 0 To dt.Rows.Count - 1
                     DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription("Xử lý: " & i + 1 & " / " & dt.Rows.Count)
                     Dim dr As DataRow
@@ -111,6 +111,8 @@ WHERE b.Ky_dang_ky = " & mKy_dang_ky & " AND a.Huy_lop = 0 AND EXISTS (SELECT * 
                 ' Reloading both grids moves the added sections across and clears every tick.
                 LoadDaChon()
             Catch ex As Exception
+                LoadChon()
+                LoadDaChon()
                 Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End Try
         Finally
@@ -188,6 +190,9 @@ WHERE b.Ky_dang_ky = " & mKy_dang_ky & " AND a.Huy_lop = 0 AND EXISTS (SELECT * 
                     LoadChon()
                 End If
             Catch ex As Exception
+                LoadDaChon()
+                LoadChon()
+                Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End Try
         Finally
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
