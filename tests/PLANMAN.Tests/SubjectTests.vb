@@ -222,6 +222,30 @@ Public Class SubjectTests
         End Try
     End Sub
 
+    ' A design of more than 100 credits (the credit box's default maximum) opens with its purpose and saves a change.
+    <Fact>
+    Public Sub ThietKe_ChuongTrinhDaoTao_EditsADesignOfMoreThan100Credits()
+        Dim idCn = CInt(Connect.ExecuteScalar("INSERT INTO dmChuyenNganh (Chuyen_nganh, Ma_chuyen_nganh) VALUES (N'CN 150 tín chỉ', N'T150-CN') SELECT @@IDENTITY"))
+        Dim idDt = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_chuyen_nganh, So_ky_hoc, So_hoc_trinh, Muc_dich, isThietKe) VALUES (" & idCn & ", 8, 150, N'Kỹ sư', 1) SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer = PlanTests.OnModal(New List(Of String), Sub(d)
+                                                                      If Not TypeOf d Is frmThietKe_ChuongTrinhDaoTaoItem Then Return
+                                                                      CType(d, frmThietKe_ChuongTrinhDaoTaoItem).nrSo_hoc_ky.Value = 9
+                                                                      CType(d, frmThietKe_ChuongTrinhDaoTaoItem).btnCatNhat.PerformClick()
+                                                                  End Sub), frm As New frmThietKe_ChuongTrinhDaoTaoDanhSach()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_dt")) = idDt)
+                CatalogueScreenTests.PressCell(view, frm.GridColumn8)
+            End Using
+            Assert.Equal("9|150|Kỹ sư", String.Join("|", Connect.SelectTable("SELECT So_ky_hoc, So_hoc_trinh, Muc_dich FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & idDt).Rows(0).ItemArray))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+        End Try
+    End Sub
+
     ' A class added through the class dialog is listed under its specialisation; edited there, it keeps its new name.
     <Fact>
     Public Sub LopList_AddsAClassAndEditsIt()
