@@ -123,6 +123,7 @@ Partial Public Class frmThoiKhoaBieuMain
             tuan_no = cmbTuan.SelectedValue
             Reload()
             cmbID_bo_mon_SelectedIndexChanged(sender, e)
+            Tab_Control_Load(TabControl1.SelectedIndex)
 
             ' Lock state is stored per user and per week. The value is built into the SQL text
             ' from gobjUser.UserID and tuan_no.
