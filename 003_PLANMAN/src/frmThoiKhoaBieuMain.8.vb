@@ -287,7 +287,7 @@ Partial Public Class frmThoiKhoaBieuMain
                                             Dim xep_tkb_bll As ESS.Bussines.Xep_ThoiKhoaBieu_BLL = New ESS.Bussines.Xep_ThoiKhoaBieu_BLL
                                             xep_tkb_bll.InsertDB_TKB(objSuKien)
                                         Catch ex As Exception
-
+                                            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                                         End Try
 
                                     Next
@@ -328,12 +328,12 @@ Partial Public Class frmThoiKhoaBieuMain
                             End If
                         End If
                     Catch ex As Exception
-
+                        Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     End Try
                 Next
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 #End Region

@@ -255,17 +255,17 @@ Partial Public Class frmThoiKhoaBieuMain
 
                                     Next
                                 Catch ex As Exception
-
+                                    Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                                 End Try
                             Next
                         End If
                     Catch ex As Exception
-
+                        Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     End Try
                 Next
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
