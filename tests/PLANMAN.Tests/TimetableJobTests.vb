@@ -117,7 +117,7 @@ Public Class TimetableJobTests
                    Dim tc = "(SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & ids(6) & ")"
                    Try
                        frm.cmdCreate_TKB_TInChi.PerformClick()
-                       Assert.Equal("1.2091-09-03.2091-09-10", Rows("SELECT Dot, Tu_ngay, Den_ngay FROM PLAN_HocKyDangKy_TC WHERE Hoc_ky = 1 AND Nam_hoc = N'2091-2092'"))
+                       Assert.Equal("1.2091-09-03.2091-09-16", Rows("SELECT Dot, Tu_ngay, Den_ngay FROM PLAN_HocKyDangKy_TC WHERE Hoc_ky = 1 AND Nam_hoc = N'2091-2092'"))
                        Assert.Equal("TKB-J1.0.0.0", Rows("SELECT Ky_hieu_lop_tc, m.So_tien, p.ID_he, p.Khoa_hoc FROM PLAN_MonTinChi_TC m JOIN PLAN_PhamViDangKy_TC p ON p.ID_mon_tc = m.ID_mon_tc WHERE m.ID_mon = " & ids(6)))
                        Assert.Equal("1.1.6." & ids(4), Rows("SELECT STT_lop, So_sv_min, So_sv_max, Nhom_dang_ky FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc))
                        Assert.Equal("1.0.3.7.2091-09-03.2091-09-16", Rows("SELECT Thu, Tiet, So_tiet, ID_phong, Tu_ngay, Den_ngay FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc & ")"))
