@@ -217,6 +217,31 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
+    ' The automatic timetable's run (frmThoiKhoaBieu_TuDong_View, opened by 102 on the scheduling service's answer): Lưu copies the
+    ' run's placed sessions onto the credit class's sessions of the same ID and leaves a session the run could not place (Thu -1) as it was.
+    <Fact>
+    Public Sub ThoiKhoaBieuTuDong_SavesTheRunsPlacedSessions_AndKeepsOneItCouldNotPlace()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Dim sk = CInt(Connect.ExecuteScalar("SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3)))
+        Dim sk2 = Ins("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & tc(3) & ", 2, 5, 3, 1, 2)")
+        Connect.Execute("INSERT INTO Plan_ThamSoHocHoiChiTiet (ID, ID_tham_so_hoc_hoi, ID_lop_tc, Ten_lop_tc, ID_mon, Buoi_hoc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, ID_phong) VALUES (" &
+                        sk & ", 990301, " & tc(3) & ", N'TKB-TC.1', " & tc(1) & ", 1, -1, 0, 3, 1, 2, NULL), (" & sk2 & ", 990301, " & tc(3) & ", N'TKB-TC.1', " & tc(1) & ", 2, 3, 0, 3, 1, 2, " & tc(4) & ")")
+        Try
+            Using answer As New TimetableGridTests.Modals(), frm As New frmThoiKhoaBieu_TuDong_View(990301)
+                frm.Show()
+                frm.btnLuu.PerformClick()
+                Application.DoEvents()
+                Assert.Contains(answer.Seen, Function(x) x.Contains("Thành công"))
+            End Using
+            Assert.Equal({"1:0:" & tc(4), "3:0:" & tc(4)}, Connect.SelectTable("SELECT Thu, Tiet, ID_phong FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY ID").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)))
+        Finally
+            Connect.Execute("DELETE FROM Plan_ThamSoHocHoiChiTiet WHERE ID_tham_so_hoc_hoi = 990301")
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
     ' The theory subjects' spread (frmLichPhanBoMonHocLyThuyet, opened from the manual credit timetables): the term's sections
     ' of the week by day and block of periods, less those whose code holds an excluded code; a trailing comma excludes no more.
     <Fact>
