@@ -117,6 +117,29 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+    ' Choosing another registration period clears the level, so the grid no longer lists the first period's credit classes.
+    <Fact>
+    Public Sub XepThoiKhoaBieuDonGian_ListsNoClassOfThePreviousPeriod_WhenAnotherPeriodIsChosen()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Dim ky2 = Ins("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (1, N'2030-2031', 2, 1, 2, 2030, 2030, '2030-09-03', '2030-09-16')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmXepThoiKhoaBieu_DonGian(), answer As New TimetableGridTests.Modals()
+                frm.Show()
+                frm.luDot.EditValue = tc(0)
+                frm.luID_he.EditValue = ids(3)
+                Assert.Equal(1, frm.bgrvDanhSach.DataRowCount)
+                frm.luDot.EditValue = ky2
+                Assert.Equal(0, frm.bgrvDanhSach.DataRowCount)
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky2)
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
     <Fact>
     Public Sub MoLopVaPhanPhong_ListsThePeriodsCreditClasses()
         Dim ids = TimetableGridTests.MakePlan(2030)
