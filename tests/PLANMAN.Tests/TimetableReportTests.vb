@@ -120,6 +120,27 @@ Public Class TimetableReportTests
             End Sub)
     End Sub
 
+    ' A week chosen while the lecturer tab shows leaves the screen's jobs on the lecturers: "Thêm ngày nghỉ" opens the lecturer's days.
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_KeepsItsJobsOnTheLecturerTab_WhenAnotherWeekIsChosen()
+        OnWeekWithSession(
+            Sub(frm)
+                frm.TabControl1.SelectedIndex = 1
+                ClickOn(frm.TabControl1)
+                frm.cmbTuan.SelectedIndex = 0
+                frm.cmbTuan.SelectedIndex = 1
+                frm.fgGiaoVien.Select(frm.fgGiaoVien.Rows.Fixed, 1)
+                Dim opened As Type = Nothing
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  If opened Is Nothing Then opened = f.GetType()
+                                                                  Return False
+                                                              End Function)
+                    frm.mnuNgayNghi.PerformClick()
+                End Using
+                Assert.Equal(GetType(frmTKB_giaovien), opened)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ThoiKhoaBieuMain_SchedulesTheWeekAutomatically_SavesIt_AndClearsIt()
         OnWeekWithSession(
