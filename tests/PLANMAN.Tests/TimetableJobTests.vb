@@ -137,6 +137,37 @@ Public Class TimetableJobTests
                    End Try
                End Sub)
     End Sub
+    <Fact>
+    Public Sub CreateTKBTinChi_CountsEachClasssOwnStudents_BesideAParallelClassOfTheSameMajor()
+        OnWeek(Sub(frm, ids)
+                   ' TKB-L2, of the same level, intake and major, also has a session of the subject; TKB-L1 alone has a student
+                   Const sv As String = "00000000-0000-0000-0000-00000000f202"
+                   Dim cn = Ins("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành song song')")
+                   Dim ct = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (-9093, " & ids(6) & ", 1, 3)")
+                   Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
+                   Dim lop2 = Ins("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, " & cn & ", 0)")
+                   Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & ids(4) & ", 0)")
+                   For Each l In {ids(4), lop2}
+                       Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich) VALUES (" & ids(7) & ", " & l & ", " & ids(6) & ", " & ids(2) & ", 1, 0, 3, 0, 1, 1)")
+                   Next
+                   Dim tc = "(SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & ids(6) & ")"
+                   Try
+                       frm.cmdCreate_TKB_TInChi.PerformClick()
+                       Assert.Equal("1.1.6." & ids(4), Rows("SELECT STT_lop, So_sv_min, So_sv_max, Nhom_dang_ky FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc))
+                   Finally
+                       Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc & ")")
+                       Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN " & tc)
+                       Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc IN " & tc)
+                       Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & ids(6))
+                       Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Nam_hoc = N'2091-2092'")
+                       Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'" & sv & "'")
+                       Connect.Execute("DELETE FROM PLAN_Sukiens WHERE ID_lop = " & lop2)
+                       Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & lop2)
+                       Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt_mon = " & ct)
+                       Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
+                   End Try
+               End Sub)
+    End Sub
     ' Week 2 gets an unplaced 2-period session of the subject, which the screen shows once the week is chosen again; the class's
     ' row of the class grid is selected.
     Private Shared Sub SelectClassWithSession(frm As frmThoiKhoaBieuMain, ids As Integer())
