@@ -455,7 +455,7 @@ Public Class lorlaVia_PhanGiangVienGiangDay
                     Drop = True
                     ' The drop handler reads ID_cb and Ho_ten from the form fields, not from this
                     ' "ID-name" payload string.
-                    Me.DoDragDrop(ID_cb.ToString + "-" + Ho_ten.ToString, DragDropEffects.Copy)
+                    If Me.DoDragDrop(ID_cb.ToString + "-" + Ho_ten.ToString, DragDropEffects.Copy) = DragDropEffects.None Then Drop = False
 
 
                 End If
@@ -503,11 +503,11 @@ Public Class lorlaVia_PhanGiangVienGiangDay
                     SQL = "UPDATE PLAN_LOPTINCHI_TC SET ID_CB3=N'" & ID_cb & "' WHERE ID_LOP_TC=" & CInt(fgLop.Item(ht.Row, "ID_LOP_TC"))
                 End If
                 clsDM.Execute(SQL)
-                Drop = False
             Else
                 Thongbao("Bạn chưa có quyền quản lý học phần khoa này !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         End If
+        Drop = False
     End Sub
 
     Private Sub fgLop_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles fgLop.DragOver
