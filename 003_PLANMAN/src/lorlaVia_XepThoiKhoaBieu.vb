@@ -166,7 +166,7 @@ Public Class lorlaVia_XepThoiKhoaBieu
                     Identity = fgLopTC.Item(dndMouseDownRow, "Identity")
                     Drop = True
                     ' DoDragDrop does not return until the drop ends or is cancelled.
-                    Me.DoDragDrop(Identity.ToString, DragDropEffects.Copy)
+                    If Me.DoDragDrop(Identity.ToString, DragDropEffects.Copy) = DragDropEffects.None Then Drop = False
 
                 End If
             End If
@@ -346,6 +346,7 @@ Public Class lorlaVia_XepThoiKhoaBieu
         ' Drop is True only when the drag began in fgLopTC's MouseMove, so drags from elsewhere
         ' are ignored. Row 0 is the zero-height fixed row.
         If hti.Row > 0 And Drop Then
+            Drop = False
             Dim n As Integer
             Dim dv As DataView = CType(fg.DataSource, System.Data.DataView)
             Dim dt As DataTable = dv.ToTable
@@ -411,8 +412,8 @@ Public Class lorlaVia_XepThoiKhoaBieu
                 plan.ds_sukiens.get_Sukien(Identity).Ca_hoc = Ca_hoc
                 Call HienThi_TheoKhoa()
             End If
-            Drop = False
         End If
+        Drop = False
     End Sub
 
     Private Sub fgLopTC_Click(sender As Object, e As EventArgs) Handles fgLopTC.Click
