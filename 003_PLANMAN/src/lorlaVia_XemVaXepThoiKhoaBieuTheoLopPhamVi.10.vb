@@ -327,12 +327,12 @@ labv:
             If isTrungLichGiaoVien(sk0, sk0.Thu, sk0.Tiet, sk0.Tu_ngay, sk0.Den_ngay) Then
                 sk0.Tu_tuan = Tu_tuan_0
                 sk0.Den_tuan = Den_tuan_0
-                Return "Giáo viên " & sk0.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk0.Den_tuan
+                Return "Giáo viên " & sk0.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             ElseIf isTrungLichPhongHoc(sk0, sk0.Thu, sk0.Tiet, sk0.Tu_ngay, sk0.Den_ngay) Then
                 sk0.Tu_tuan = Tu_tuan_0
                 sk0.Den_tuan = Den_tuan_0
 
-                Return "Phòng học " & sk0.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk0.Den_tuan
+                Return "Phòng học " & sk0.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             Else
                 mbllThoiKhoaBieu.bllSuKienTinChi.Update(sk0, mNam_hoc)
             End If
@@ -392,7 +392,7 @@ labv:
                 sk0.Den_ngay = Den_ngay_0
 
 
-                Return "Giáo viên " & sk0.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk0.Den_tuan
+                Return "Giáo viên " & sk0.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             ElseIf isTrungLichPhongHoc(sk0, sk0.Thu, sk0.Tiet, sk0.Tu_ngay, sk0.Den_ngay) Then
                 sk0.Tu_tuan = Tu_tuan_0
                 sk0.Den_tuan = Den_tuan_0
@@ -400,7 +400,7 @@ labv:
                 sk0.Den_nam = Den_nam_0
                 sk0.Tu_ngay = Tu_ngay_0
                 sk0.Den_ngay = Den_ngay_0
-                Return "Phòng học " & sk0.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk0.Den_tuan
+                Return "Phòng học " & sk0.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
             If sk0.Thu >= 0 Then
                 If isTrungNgayNghi(sk0, sk0.Thu) Then
