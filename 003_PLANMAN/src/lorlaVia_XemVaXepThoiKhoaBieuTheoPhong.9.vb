@@ -311,12 +311,12 @@ finish:
             If isTrungLichGiaoVien(sk, sk.Thu, sk.Tiet, sk.Tu_ngay, sk.Den_ngay) = True Then
                 sk.Tu_tuan = tuTuan
                 sk.Den_tuan = denTuan
-                Return "Giáo viên " & sk.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk.Den_tuan
+                Return "Giáo viên " & sk.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
             If isTrungLichPhongHoc(sk, sk.Thu, sk.Tiet, sk.Tu_ngay, sk.Den_ngay) Then
                 sk.Tu_tuan = tuTuan
                 sk.Den_tuan = denTuan
-                Return "Phòng học " & sk.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk.Den_tuan
+                Return "Phòng học " & sk.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
 
             mbllThoiKhoaBieu.bllSuKienTinChi.Update(sk, mNam_hoc)
@@ -373,7 +373,7 @@ finish:
                 sk.Tu_ngay = tuNgay
                 sk.Den_ngay = denNgay
 
-                Return "Giáo viên " & sk.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk.Den_tuan
+                Return "Giáo viên " & sk.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
             If isTrungLichPhongHoc(sk, sk.Thu, sk.Tiet, sk.Tu_ngay, sk.Den_ngay) Then
 
@@ -384,7 +384,7 @@ finish:
                 sk.Tu_ngay = tuNgay
                 sk.Den_ngay = denNgay
 
-                Return "Phòng học " & sk.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk.Den_tuan
+                Return "Phòng học " & sk.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
 
             mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(sk, mNam_hoc)
