@@ -363,7 +363,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
 
     Private Sub UpdateTietDaXep(ByVal sk As Su_kienModel)
         ' Sessions are grouped by Buoi_so alone. Each counted session adds the period total
-        ' computed from sk's own weeks and dates.
+        ' computed from its own weeks and dates.
         Dim listSu_kien = mListSuKien.Where(Function(x) x.Buoi_so = sk.Buoi_so).OrderBy(Function(x) x.Buoi_so).ToList
         Dim so_tiet_cua_khoang_thoi_gian_nay = 0
         Dim so_tiet_bi_nghi = 0
@@ -386,10 +386,10 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
             If item.Den_tuan <= 0 Then
                 Continue For
             End If
-            If sk.Tu_nam <> 0 And sk.Den_nam <> 0 And Not sk.Tu_nam = sk.Den_nam Then
+            If item.Tu_nam <> 0 And item.Den_nam <> 0 And Not item.Tu_nam = item.Den_nam Then
                 Dim listDate As New List(Of Date)
                 For Each dr As DataRow In mdtKeHoachTuan.Rows
-                    If CDate(dr("Tu_ngay").ToString) >= sk.Tu_ngay And CDate(dr("Tu_ngay").ToString) < sk.Den_ngay Then
+                    If CDate(dr("Tu_ngay").ToString) >= item.Tu_ngay And CDate(dr("Tu_ngay").ToString) < item.Den_ngay Then
                         If Not listDate.Contains(CDate(dr("Tu_ngay").ToString)) Then
                             listDate.Add(CDate(dr("Tu_ngay").ToString))
                         End If
@@ -399,11 +399,11 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                 ' When the session spans two years, week numbers can't be subtracted. Instead it
                 ' counts the distinct week start dates in the week plan from Tu_ngay up to, but
                 ' not including, Den_ngay, then multiplies by So_tiet.
-                so_tiet_cua_khoang_thoi_gian_nay += (sk.So_tiet * listDate.Count)
+                so_tiet_cua_khoang_thoi_gian_nay += (item.So_tiet * listDate.Count)
             Else
                 ' Same-year case: periods times weeks inclusive. For example, So_tiet 3 over weeks
                 ' 5 to 12 gives 3 × 8 = 24.
-                so_tiet_cua_khoang_thoi_gian_nay += sk.So_tiet * (sk.Den_tuan - sk.Tu_tuan + 1)
+                so_tiet_cua_khoang_thoi_gian_nay += item.So_tiet * (item.Den_tuan - item.Tu_tuan + 1)
             End If
             If IsNothing(mdtLichBanNgayNghi) Then
                 Continue For
