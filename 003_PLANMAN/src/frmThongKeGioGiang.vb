@@ -1,5 +1,6 @@
 Imports ESS.Bussines
 Imports ESSUtility
+Imports System.Globalization
 
 ''' <summary>
 ''' Report screen for lecturer teaching hours. The grid, date range and timetable/plan options start
@@ -100,12 +101,12 @@ Public Class frmThongKeGioGiang
                 End If
             End If
             ' A date bound applies only when its picker's checkbox is ticked. Both start unticked,
-            ' and the date text follows the current culture's format.
+            ' and the date text is written in ISO form, whatever the culture.
             If dtpTu_ngay.Checked = True Then
-                sqlSelect += " AND b.Tu_ngay>='" & dtpTu_ngay.Value.ToString & "'"
+                sqlSelect += " AND b.Tu_ngay>='" & dtpTu_ngay.Value.ToString("yyyy-MM-dd'T'HH:mm:ss", CultureInfo.InvariantCulture) & "'"
             End If
             If dtpDen_ngay.Checked = True Then
-                sqlSelect += " AND b.Den_ngay<='" & dtpDen_ngay.Value.ToString & "'"
+                sqlSelect += " AND b.Den_ngay<='" & dtpDen_ngay.Value.ToString("yyyy-MM-dd'T'HH:mm:ss", CultureInfo.InvariantCulture) & "'"
             End If
             dv = objtkbBo.ThongKeGioGiangTKB(sqlSelect).DefaultView
         Else
