@@ -310,7 +310,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 sk_thay_doi.Tu_tuan = Tu_tuan_Backup
                 sk_thay_doi.Den_tuan = Den_tuan_Backup
 
-                Return "Giáo viên " + sk_thay_doi.Ho_ten + " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk_thay_doi.Den_tuan
+                Return "Giáo viên " + sk_thay_doi.Ho_ten + " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
 
             End If
             If isTrungLichPhongHoc(sk_thay_doi, sk_thay_doi.Thu, sk_thay_doi.Tiet, sk_thay_doi.Tu_ngay, sk_thay_doi.Den_ngay) Then
@@ -318,7 +318,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 sk_thay_doi.Tu_tuan = Tu_tuan_Backup
                 sk_thay_doi.Den_tuan = Den_tuan_Backup
 
-                Return "Phòng học " + sk_thay_doi.So_phong + " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk_thay_doi.Den_tuan
+                Return "Phòng học " + sk_thay_doi.So_phong + " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
 
             End If
 
@@ -387,7 +387,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 sk_thay_doi.Tu_ngay = tu_ngay_backup
                 sk_thay_doi.Den_ngay = den_ngay_backup
 
-                Return "Giáo viên " + sk_thay_doi.Ho_ten + " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk_thay_doi.Den_tuan
+                Return "Giáo viên " + sk_thay_doi.Ho_ten + " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
 
             End If
             If isTrungLichPhongHoc(sk_thay_doi, sk_thay_doi.Thu, sk_thay_doi.Tiet, sk_thay_doi.Tu_ngay, sk_thay_doi.Den_ngay) Then
@@ -401,7 +401,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 sk_thay_doi.Tu_ngay = tu_ngay_backup
                 sk_thay_doi.Den_ngay = den_ngay_backup
 
-                Return "Phòng học " + sk_thay_doi.So_phong + " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & sk_thay_doi.Den_tuan
+                Return "Phòng học " + sk_thay_doi.So_phong + " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
 
             End If
 
