@@ -322,17 +322,17 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             ' When the session runs across two calendar years, the count uses week-plan dates
             ' instead of week numbers. Each distinct Tu_ngay falling in [Tu_ngay, Den_ngay) of the
             ' session counts once, with the end date excluded.
-            If sk.Tu_nam <> 0 And sk.Den_nam <> 0 And sk.Tu_nam <> sk.Den_nam Then
+            If item.Tu_nam <> 0 And item.Den_nam <> 0 And item.Tu_nam <> item.Den_nam Then
                 Dim lstThu As New List(Of Date)
                 For Each nghi_row As DataRow In mdtKeHoachTuan.Rows
-                    If CDate(nghi_row.Item("Tu_ngay").ToString) >= sk.Tu_ngay And CDate(nghi_row.Item("Tu_ngay").ToString) < sk.Den_ngay Then
+                    If CDate(nghi_row.Item("Tu_ngay").ToString) >= item.Tu_ngay And CDate(nghi_row.Item("Tu_ngay").ToString) < item.Den_ngay Then
                         If Not lstThu.Contains(CDate(nghi_row.Item("Tu_ngay").ToString)) Then lstThu.Add(CDate(nghi_row.Item("Tu_ngay").ToString))
                     End If
                 Next
-                SoTietChuan = SoTietChuan + sk.So_tiet * lstThu.Count
+                SoTietChuan = SoTietChuan + item.So_tiet * lstThu.Count
             Else
                 ' Inclusive week span. For example, 3 periods over weeks 1 to 15 adds 3 * 15 = 45.
-                SoTietChuan = SoTietChuan + sk.So_tiet * (sk.Den_tuan - sk.Tu_tuan + 1)
+                SoTietChuan = SoTietChuan + item.So_tiet * (item.Den_tuan - item.Tu_tuan + 1)
             End If
 
             ' Each rest-day row subtracts So_tiet once if its day list holds the item's day and
