@@ -155,7 +155,7 @@ Public Class lorlaVia_KeHoachThi_LapKeHoachChiTiet_HPTinChi
                 If _dt.Rows.Count > 0 Then
                     _sql = "INSERT INTO dbo.MARK_TochucThi_TC (Hoc_ky,Nam_hoc,ID_he,ID_khoa,ID_mon,Lan_thi,Dot_thi,Ngay_thi,Ca_thi,Nhom_tiet,Ky_dang_ky,ID_mon_tc,Locked) " & _
                            "VALUES (" & mHoc_ky & ",'" & Replace(mNam_hoc, "'", "''") & "'," & _dt.Rows(0)("ID_he") & "," & _dt.Rows(0)("ID_khoa") & "," & cmbID_mon.SelectedValue & "," & cmbLan_thi.Text & "," & cmbDot_thi.Text & ",'" & _
-                           dtpNgay_thi.Value & "'," & _hinh_thuc_thi_tc & "," & cmbCap_tiet.Text & "," & _dt.Rows(0)("Ky_dang_ky") & "," & cmbID_hoc_phan.SelectedValue & ",0)"
+                           dtpNgay_thi.Value.ToString("yyyy-MM-dd'T'HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'," & _hinh_thuc_thi_tc & "," & cmbCap_tiet.Text & "," & _dt.Rows(0)("Ky_dang_ky") & "," & cmbID_hoc_phan.SelectedValue & ",0)"
                     _mdanhmuc.Execute(_sql)
                 End If
             End If
