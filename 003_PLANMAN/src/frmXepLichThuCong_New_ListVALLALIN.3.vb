@@ -111,14 +111,17 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                         tiet = tiet + item.So_tiet * (item.Den_tuan - item.Tu_tuan + 1)
                     End If
                     If Not IsNothing(mdtLichBanNgayNghi) Then
+                        Dim tuanDaTru As New List(Of String)
                         For Each ngay_nghi As DataRow In mdtLichBanNgayNghi.Rows
                             If Not IsNumeric(ngay_nghi("Tu_tuan").ToString) Then Continue For
                             If Not IsNumeric(ngay_nghi("Den_tuan").ToString) Then Continue For
 
-                            ' Each holiday row whose day list contains this session's day and
-                            ' whose week range overlaps the session's weeks takes away one
-                            ' session's periods.
-                            If ngay_nghi("Thus").ToString.Split(",").Contains(CStr(item.Thu)) And ngay_nghi("Tu_tuan") <= item.Den_tuan And ngay_nghi("Den_tuan") >= item.Tu_tuan Then
+                            ' Each holiday week whose day list contains this session's day and
+                            ' which falls in the session's weeks takes away one session's periods,
+                            ' so a day covered by two holiday rows counts once.
+                            If ngay_nghi("Thus").ToString.Split(",").Contains(CStr(item.Thu)) And ngay_nghi("Tu_tuan") <= item.Den_tuan And ngay_nghi("Den_tuan") >= item.Tu_tuan _
+                                And Not tuanDaTru.Contains(ngay_nghi("Tu_tuan").ToString) Then
+                                tuanDaTru.Add(ngay_nghi("Tu_tuan").ToString)
                                 TietXep += item.So_tiet
                             End If
                         Next
