@@ -86,7 +86,11 @@ Partial Public Class frmXepLichThuCong_New_ListVALLALIN
                                 End If
                             End If
                         End If
+                    Else
+                        If String.Empty <> ttTKB.GetToolTip(grcLichDaoTao) Then ttTKB.SetToolTip(grcLichDaoTao, String.Empty)
                     End If
+                Else
+                    If String.Empty <> ttTKB.GetToolTip(grcLichDaoTao) Then ttTKB.SetToolTip(grcLichDaoTao, String.Empty)
                 End If
             End If
         Catch ex As Exception
