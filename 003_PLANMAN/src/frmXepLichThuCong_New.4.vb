@@ -17,17 +17,17 @@ Partial Public Class frmXepLichThuCong_New
             ' If no card is focused or ID is not numeric, this throws and the Catch empties the
             ' timetable grid.
             mID = crdSuKien.GetFocusedDataRow("ID")
-            ' IIf evaluates both branches. A null or DBNull value is not numeric, so it falls back
+            ' IIf evaluates both branches. A null or DBNull room, or an empty teacher, falls back
             ' to 0 and the room or teacher schedule is not loaded.
             Dim ID_phong As Integer = CType(IIf(IsNumeric(crdSuKien.GetFocusedDataRow("ID_phong")), crdSuKien.GetFocusedDataRow("ID_phong"), 0), Integer)
-            Dim ID_cb As String = CType(IIf(IsNumeric(crdSuKien.GetFocusedDataRow("ID_cb")), crdSuKien.GetFocusedDataRow("ID_cb"), 0), String)
+            Dim ID_cb As String = CType(IIf(String.IsNullOrEmpty(crdSuKien.GetFocusedDataRow("ID_cb").ToString), 0, crdSuKien.GetFocusedDataRow("ID_cb")), String)
             mTu_tuan = CType(IIf(IsNumeric(crdSuKien.GetFocusedDataRow("Tu_tuan")), crdSuKien.GetFocusedDataRow("Tu_tuan"), 0), Integer)
             mDen_tuan = CType(IIf(IsNumeric(crdSuKien.GetFocusedDataRow("Den_tuan")), crdSuKien.GetFocusedDataRow("Den_tuan"), 0), Integer)
 
             If (ID_phong > 0) Then
                 LoadLichPhongHoc(GetTuanThuByID_kh(CInt(cmbTuanHienTai.SelectedValue)), ID_phong)
             End If
-            If (ID_cb > 0) Then
+            If (ID_cb <> "0") Then
                 LoadLichGiaoVien(GetTuanThuByID_kh(CInt(cmbTuanHienTai.SelectedValue)), ID_cb)
             End If
             ' Runs whether or not a room or teacher schedule was loaded.
@@ -216,6 +216,7 @@ Partial Public Class frmXepLichThuCong_New
                 ' A row dropped back onto its own grid's table is ignored.
                 If (dr IsNot Nothing) AndAlso (sources IsNot Nothing) AndAlso (dr.Table IsNot sources) Then
                     Dim hitInfo As GridHitInfo = grvTKB.CalcHitInfo(grcTable.PointToClient(New Point(e.X, e.Y)))
+                    If hitInfo.Column Is Nothing Then Exit Sub
                     Dim s_thu As String = hitInfo.Column.FieldName.ToString()
                     s_thu = s_thu.Replace("Thu_", "").Replace("_show", "")
                     ' Only "Thu_<n>_show" columns leave a number after stripping, so drops on the
@@ -267,6 +268,7 @@ Partial Public Class frmXepLichThuCong_New
             End If
             If (dr IsNot Nothing) AndAlso (sources IsNot Nothing) AndAlso (dr.Table IsNot sources) AndAlso dr.Table.TableName.ToLower = "dtphonghoc" Then
                 Dim hitInfo As GridHitInfo = grvTKB.CalcHitInfo(grcTable.PointToClient(New Point(e.X, e.Y)))
+                If hitInfo.Column Is Nothing Then Exit Sub
                 Dim s_thu As String = hitInfo.Column.FieldName.ToString()
                 s_thu = s_thu.Replace("Thu_", "").Replace("_show", "")
                 Dim Vi_tri As Integer = hitInfo.RowHandle
@@ -302,6 +304,7 @@ Partial Public Class frmXepLichThuCong_New
             'dtGiaoVien
             If (dr IsNot Nothing) AndAlso (sources IsNot Nothing) AndAlso (dr.Table IsNot sources) AndAlso dr.Table.TableName.ToLower = "dtgiaovien" Then
                 Dim hitInfo As GridHitInfo = grvTKB.CalcHitInfo(grcTable.PointToClient(New Point(e.X, e.Y)))
+                If hitInfo.Column Is Nothing Then Exit Sub
                 Dim s_thu As String = hitInfo.Column.FieldName.ToString()
                 s_thu = s_thu.Replace("Thu_", "").Replace("_show", "")
                 Dim Vi_tri As Integer = hitInfo.RowHandle
@@ -316,7 +319,7 @@ Partial Public Class frmXepLichThuCong_New
                     Dim _su_kien_model = mListSuKien.Where(Function(m) m.ID = _id).FirstOrDefault()
 
                     If Not IsNothing(_su_kien_model) Then
-                        Dim _id_cb As Integer = _su_kien_model.ID_cb
+                        Dim _id_cb As String = _su_kien_model.ID_cb
                         If isTrungLichGiaoVienMessage(_su_kien_model, dr("ID_cb"), s_thu, Buoi_hoc) <> String.Empty Then
                             If (DialogResult.No = MessageBox.Show(isTrungLichGiaoVienMessage(_su_kien_model, dr("ID_cb"), s_thu, Buoi_hoc) & ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Question)) Then
                                 ' The model's ID_cb is saved before the check and written back
