@@ -40,9 +40,9 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                     ' mbllThoiKhoaBieu.listSuKien below.
                     Dim lstBuoiCu = mListSuKien.Where(Function(a As Su_kienModel) a.ID_lop_tc = aItem.ID_lop_tc).ToList()
                     Dim Newbg = aItem.Copy()
-                    ' Buoi_so is the current session count for the class. With 3 sessions listed,
-                    ' the copy gets Buoi_so 3.
-                    Newbg.Buoi_so = lstBuoiCu.Count
+                    ' Buoi_so follows the current session count for the class. With 3 sessions listed,
+                    ' the copy gets Buoi_so 4.
+                    Newbg.Buoi_so = lstBuoiCu.Count + 1
                     ' The copy starts without a slot: day and period are -1 and isXep is False.
                     ' The week, year, date and campus ranges are carried over from the source
                     ' session.
