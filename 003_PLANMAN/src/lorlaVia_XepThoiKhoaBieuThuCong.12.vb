@@ -35,9 +35,9 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                     Dim dstuan = (From x In mListSuKien Where x.ID_lop_tc = Pro_sk.ID_lop_tc).ToList
 
                     Dim sk = Pro_sk.Copy
-                    ' Buoi_so is the count of sessions the class already has in mListSuKien. For
-                    ' example, a class with 3 sessions gives the new one Buoi_so = 3.
-                    sk.Buoi_so = dstuan.Count
+                    ' Buoi_so follows the count of sessions the class already has in mListSuKien. For
+                    ' example, a class with 3 sessions gives the new one Buoi_so = 4.
+                    sk.Buoi_so = dstuan.Count + 1
                     ' Thu and Tiet of -1 with isXep False leave the new session unplaced. It keeps
                     ' the template's week and date range.
                     sk.Thu = -1
