@@ -1439,7 +1439,9 @@ CREATE TABLE dbo.[PLAN_MuonPhongHoc] (
 GO
 
 CREATE TABLE dbo.[PLAN_NgayNghiLe] (
+    [ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
     [Den_ngay] DATETIME,
+    [Ten_ngay_nghi_le] NVARCHAR(255),
     [Tu_ngay] DATETIME
 )
 GO

@@ -386,6 +386,25 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
+    ' A holiday of the year (a Sunday of week 1) is read with its ID and name, and the list still shows the sessions.
+    <Fact>
+    Public Sub XepLichThuCongList_ListsTheSessionsOfAYearWithAHoliday()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("INSERT INTO PLAN_NgayNghiLe (Ten_ngay_nghi_le, Tu_ngay, Den_ngay) VALUES (N'Nghỉ TKB', '2030-09-08', '2030-09-08')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(), frm = OpenManualList(tc, ids(1), 2)
+                Assert.Equal(1, frm.grvSuKien.DataRowCount)
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_NgayNghiLe WHERE Ten_ngay_nghi_le = N'Nghỉ TKB'")
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
     ' Its split ("Ngắt sự kiện này") at a week: the session keeps its weeks up to it and a new one takes the rest; the session's
     ' last week leaves nothing to split off and is refused.
     <Fact>
