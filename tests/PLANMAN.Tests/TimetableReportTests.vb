@@ -247,6 +247,27 @@ Public Class TimetableReportTests
             End Sub)
     End Sub
 
+    ' The week holds a placed theory session of the subject, whose plan row is of no merged class: the term's job adds
+    ' the two missing sessions like it, with no error
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_AddsTheMissingSessionsBesideAPlacedOne()
+        OnWeekWithSession(
+            Sub(frm)
+                Dim week = CInt(frm.cmbTuan.SelectedValue)
+                Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet) SELECT ID_kh_mon, " & week & ", 7, 7 FROM PLAN_KeHoachMon WHERE Nam_hoc = N'2091-2092'")
+                Connect.Execute("UPDATE PLAN_Sukiens SET Top_thu = 0 WHERE ID_kh_tuan = " & week)
+                Try
+                    Using answer As New Dialogs()
+                        frm.cmdTaoSuKien.PerformClick()
+                        Assert.True(answer.Seen.Single().Contains("Tạo sự kiện thành công"))
+                    End Using
+                    Assert.Equal("1.0.2 -1.-1.2 -1.-1.2", String.Join(" ", Connect.SelectTable("SELECT Thu, Tiet, So_tiet FROM PLAN_Sukiens WHERE ID_kh_tuan = " & week & " ORDER BY ID").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(".", r.ItemArray))))
+                Finally
+                    Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_tuan = " & week)
+                End Try
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ThoiKhoaBieuMain_ExportsTheClassGridToExcel()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "TKB-lop-" & Guid.NewGuid().ToString("N") & ".xlsx")

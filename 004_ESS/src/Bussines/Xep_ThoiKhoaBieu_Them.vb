@@ -19,7 +19,7 @@ Namespace ESS.Bussines
 
         ' A class's unmerged subjects of week ID_kh_tuan with their periods, and the room / lecturer / shift they had in week Tuan_cu.
         Public Function DanhSach_Sotiet_KeHoach(Tuan_cu As Integer, ID_kh_tuan As Integer, ID_lop As Integer) As DataTable
-            Return Q("SELECT x.ID_kh_mon, x.ID_lop, x.ID_mon, x.So_tiet_ly_thuyet, x.So_tiet_thuc_hanh, ISNULL(o.ID_phong, x.ID_phong_hoc) AS ID_phong, ISNULL(o.ID_cb, x.ID_cb) AS ID_cb, ISNULL(o.Ca_hoc, 0) AS Ca_hoc FROM (SELECT km.ID_kh_mon, km.ID_lop, km.ID_mon, km.ID_phong_hoc, km.ID_cb, " &
+            Return Q("SELECT x.ID_kh_mon, x.ID_lop, x.ID_mon, x.So_tiet_ly_thuyet, x.So_tiet_thuc_hanh, ISNULL(o.ID_phong, ISNULL(x.ID_phong_hoc, 0)) AS ID_phong, ISNULL(o.ID_cb, ISNULL(x.ID_cb, '')) AS ID_cb, ISNULL(o.Ca_hoc, 0) AS Ca_hoc FROM (SELECT km.ID_kh_mon, km.ID_lop, km.ID_mon, km.ID_phong_hoc, km.ID_cb, " &
                      "c.So_tiet_ly_thuyet, c.So_tiet_thuc_hanh FROM PLAN_KehoachMonChiTiet c JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = c.ID_kh_mon WHERE c.ID_kh_tuan = @t AND km.ID_lop = @l " &
                      "AND ISNULL(km.ID_lop_ghep,0) = 0) x LEFT JOIN (SELECT ID_kh_mon, MIN(ID_phong) AS ID_phong, MIN(ID_cb) AS ID_cb, MIN(Ca_hoc) AS Ca_hoc FROM PLAN_Sukiens WHERE ID_kh_tuan = @cu GROUP BY ID_kh_mon) o " &
                      "ON o.ID_kh_mon = x.ID_kh_mon", P("@t", ID_kh_tuan), P("@l", ID_lop), P("@cu", Tuan_cu))
@@ -72,7 +72,7 @@ Namespace ESS.Bussines
         End Function
 
         Private Shared Function TuanCu(ID_kh_tuan As Integer, ID_mon As Integer, ID_lop As Integer, Loai_tiet As Integer) As DataTable
-            Return Q("SELECT km.ID_lop, km.ID_mon, sk.*, km.ID_lop_ghep FROM PLAN_Sukiens sk JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon WHERE sk.ID_kh_tuan = @t AND km.ID_mon = @m AND km.ID_lop = @l " &
+            Return Q("SELECT km.ID_lop, km.ID_mon, sk.*, ISNULL(km.ID_lop_ghep, 0) AS ID_lop_ghep FROM PLAN_Sukiens sk JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = sk.ID_kh_mon WHERE sk.ID_kh_tuan = @t AND km.ID_mon = @m AND km.ID_lop = @l " &
                      "AND ISNULL(sk.Loai_tiet,0) = @lt ORDER BY sk.Thu, sk.Tiet", P("@t", ID_kh_tuan), P("@m", ID_mon), P("@l", ID_lop), P("@lt", Loai_tiet))
         End Function
 
