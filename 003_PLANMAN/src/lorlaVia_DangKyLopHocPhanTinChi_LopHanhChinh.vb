@@ -112,7 +112,7 @@ Public Class lorlaVia_DangKyLopHocPhanTinChi_LopHanhChinh
 
     ''' <summary>
     ''' Reloads the sections of the focused subject for the registration period chosen on the
-    ''' toolbar. An error leaves the grid unchanged with no message.
+    ''' toolbar. An error clears the grid and shows a message.
     ''' </summary>
     Private Sub grvMonHoc_SelectionChanged(sender As Object, e As DevExpress.Data.SelectionChangedEventArgs) Handles grvMonHoc.SelectionChanged
         Try
@@ -134,7 +134,8 @@ Public Class lorlaVia_DangKyLopHocPhanTinChi_LopHanhChinh
                 grvHocPhan.ViewCaption = "Học phần: " + grvMonHoc.GetFocusedRowCellValue("Ten_mon").ToString() + "(" + grvMonHoc.GetFocusedRowCellValue("Ky_hieu").ToString + ")"
             End If
         Catch ex As Exception
-
+            grcHocPhan.DataSource = Nothing
+            Thongbao("Thông tin lỗi: " + ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -153,7 +154,8 @@ Public Class lorlaVia_DangKyLopHocPhanTinChi_LopHanhChinh
                 grvDanhSachSinhVien.ViewCaption = "Danh sách sinh viên: " & dtSV.Rows.Count
             End If
         Catch ex As Exception
-
+            grcDanhSachSinhVien.DataSource = Nothing
+            Thongbao("Thông tin lỗi: " + ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -260,7 +262,7 @@ Public Class lorlaVia_DangKyLopHocPhanTinChi_LopHanhChinh
                             dr("Ho_ten") = grvDanhSachSinhVien.GetRowCellValue(i, "Ho_ten")
                             ' Ket_qua holds this same text for every failure. The actual reasons
                             ' are in the Ten_lop_tc column.
-                            dr("Ket_qua") = "Các lớp chọn trùng lịch học với môn khác."
+                            dr("Ket_qua") = "Đăng ký không thành công."
                             dtKetQua.Rows.Add(dr)
                         End If
                     End If
