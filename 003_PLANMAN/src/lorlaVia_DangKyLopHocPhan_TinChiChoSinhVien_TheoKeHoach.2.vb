@@ -49,6 +49,9 @@ Partial Public Class lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
 
         Dim dtDot = ESSConnect.Connect.SelectTable(sSQL, False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
         luDot.Properties.DataSource = dtDot
+        luDot.EditValue = Nothing
+        grcDanhSachMon.DataSource = Nothing
+        grcDanhSach.DataSource = Nothing
         mLoader = True
     End Sub
 
