@@ -301,11 +301,11 @@ Partial Public Class lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
         Try
             'Lấy ID sinh viên 
             Dim hs_bll As New ESS.Bussines.HoSo_BLL
-            ' This overwrites mID_sv with the ID for the code typed in txtMa_sv, not the student
-            ' chosen through search. Later actions on the form then use that ID.
-            mID_sv = hs_bll.GetID_SV(txtMa_sv.Text)
+            ' The ID for the code typed in txtMa_sv is kept locally, so mID_sv and later actions
+            ' on the form are not changed.
+            Dim ID_sv As String = hs_bll.GetID_SV(txtMa_sv.Text)
             ' Lấy list lịch sử lớp tín chỉ
-            Dim frm As New lorlaVia_DanhSachLopHocPhan_TinChi_Log(mID_sv, luDot.EditValue)
+            Dim frm As New lorlaVia_DanhSachLopHocPhan_TinChi_Log(ID_sv, luDot.EditValue)
             frm.ShowDialog()
         Catch ex As Exception
 
