@@ -111,7 +111,7 @@ Partial Public Class lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
                     "  BEGIN " + vbNewLine + _
                     "    INSERT INTO STU_DANHSACHLOPTINCHI " + _
                     "(ID_lop_tc,ID_sv,Hoc_lai,Duyet,Ngoai_ngan_sach,Cu_tuyen,Dia_chi,Hoc_phi_theo_hoc_phan,Tinh_chat,Don_gia,Cai_thien,Mien_giam_hp,Ngay_dang_ky,Huy_dang_ky,Chuyen_nganh2,Rut_bot_hoc_phan) " & _
-                    "VALUES (" + ID_lop_tc.ToString + ",'" & strID_sv & "'," & Hoc_lai & ",1," & Ngoai_ngan_sach & "," & Cu_tuyen & "," & Dia_chi & "," & So_tien_nop & ",N'" & Hinh_thuc_mon_hoc & "'," & Don_gia & "," & Cai_thien & "," & IIf(Mien_giam_hv > 0, 1, 0) & ",CONVERT(Date,'" & Today.ToShortDateString & " ',103),0," & iTerm.ToString() & ",0)" & vbNewLine & _
+                    "VALUES (" + ID_lop_tc.ToString + ",'" & strID_sv & "'," & Hoc_lai & ",1," & Ngoai_ngan_sach & "," & Cu_tuyen & "," & Dia_chi & "," & So_tien_nop & ",N'" & Hinh_thuc_mon_hoc & "'," & Don_gia & "," & Cai_thien & "," & IIf(Mien_giam_hv > 0, 1, 0) & ",CONVERT(Date,'" & Today.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & " ',103),0," & iTerm.ToString() & ",0)" & vbNewLine & _
                     "  END"
             clsDM.Execute(str_Sql)
 
@@ -213,7 +213,7 @@ Partial Public Class lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
                 If dtTKBLopDuocDK.Rows(i)("ID_lop_tc") = ID_lop_tc Then
                     Thu1 = dtTKBLopDuocDK.Rows(i)("thu")
                     Tiet1 = dtTKBLopDuocDK.Rows(i)("tiet")
-                    CaHoc1 = dtTKBLopDuocDK.Rows(i)("Ca_hoc")
+                    CaHoc1 = Val(dtTKBLopDuocDK.Rows(i)("Ca_hoc").ToString)
 
                     If IsDate(dtTKBLopDuocDK.Rows(i)("Tu_ngay").ToString) Then
                         Tu_ngay1 = dtTKBLopDuocDK.Rows(i)("Tu_ngay")
@@ -234,7 +234,7 @@ Partial Public Class lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
                             If dtTKBLopDaDK.Rows(j)("Rut_bot_hoc_phan").ToString = "" Or (dtTKBLopDaDK.Rows(j)("Rut_bot_hoc_phan").ToString <> "" AndAlso dtTKBLopDaDK.Rows(j)("Rut_bot_hoc_phan") = False) Then
                                 Thu2 = dtTKBLopDaDK.Rows(j)("thu")
                                 Tiet2 = dtTKBLopDaDK.Rows(j)("tiet")
-                                CaHoc2 = dtTKBLopDaDK.Rows(j)("Ca_hoc")
+                                CaHoc2 = Val(dtTKBLopDaDK.Rows(j)("Ca_hoc").ToString)
                                 If IsDate(dtTKBLopDaDK.Rows(j)("Tu_ngay").ToString) Then
                                     Tu_ngay2 = dtTKBLopDaDK.Rows(j)("Tu_ngay")
                                 Else
@@ -268,6 +268,7 @@ Partial Public Class lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
             Return String.Empty
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, Microsoft.VisualBasic.MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Return ex.Message
         End Try
     End Function
     Private Function KiemTraDangKyToiDa(So_hoc_trinh_max As Integer, So_hoc_trinh_dk As Integer, dtMonDK As DataTable) As Boolean
