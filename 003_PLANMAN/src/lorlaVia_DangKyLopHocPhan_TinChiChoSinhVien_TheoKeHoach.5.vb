@@ -131,7 +131,7 @@ Partial Public Class lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
     End Function
     ''' <summary>
     ''' Returns the constraint course's score, 5 for a prior-course rule met only by registration,
-    ''' or -1 when neither exists. It returns 0 if an exception occurs.
+    ''' or -1 when neither exists. It returns -1 if an exception occurs.
     ''' </summary>
     Private Function DiemMonRangBuoc(ID_mon_rb As Integer, dtDiem As DataTable, Optional isTien_quyet As Boolean = False) As Double
         Try
@@ -143,6 +143,12 @@ Partial Public Class lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
             For i As Integer = 0 To dt.Length - 1
                 If dt(i).Item("ID_mon_tuong_duong1") > 0 Then listID_mon_tuong_duong1 &= "," & dt(i).Item("ID_mon_tuong_duong1")
                 If dt(i).Item("ID_mon_tuong_duong2") > 0 Then listID_mon_tuong_duong2 &= "," & dt(i).Item("ID_mon_tuong_duong2")
+            Next
+
+            dt = mdtMonTuongDuong.Select(String.Format("ID_mon_tuong_duong1 = {0} OR ID_mon_tuong_duong2 = {0}", ID_mon_rb))
+            For i As Integer = 0 To dt.Length - 1
+                If dt(i).Item("ID_mon1") > 0 Then listID_mon_tuong_duong1 &= "," & dt(i).Item("ID_mon1")
+                If dt(i).Item("ID_mon2") > 0 Then listID_mon_tuong_duong2 &= "," & dt(i).Item("ID_mon2")
             Next
 
             ' Matches registrations that are neither cancelled nor in a cancelled class, for the
@@ -175,6 +181,7 @@ Partial Public Class lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
             Return Diem_mon_rb
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Return -1
         End Try
     End Function
     ''' <summary>
@@ -325,6 +332,10 @@ Partial Public Class lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
                     ' removes this student's registrations in classes linked to the deleted one.
                     Connect.Execute("IF EXISTS(SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = 'PLAN_LopTinChi_TC' AND COLUMN_NAME = 'ID_lop_con') " & vbCrLf &
                                     "BEGIN " & vbCrLf &
+                                    "    UPDATE b SET b.Cho_trong = isnull(b.Cho_trong,0)+1 " & vbCrLf &
+                                    "    FROM PLAN_LopTinChi_TC b JOIN " & vbCrLf &
+                                    "    STU_DanhSachLopTinChi a ON b.ID_lop_tc = a.ID_lop_tc " & vbCrLf &
+                                    $"    WHERE b.ID_lop_con = {ID_lop_tc} And a.ID_sv = '" & Replace(mID_sv, "'", "''") & "'" & vbCrLf &
                                     "    DELETE a " & vbCrLf &
                                     "    FROM STU_DanhSachLopTinChi a JOIN " & vbCrLf &
                                     "    PLAN_LopTinChi_TC b ON b.ID_lop_tc = a.ID_lop_tc " & vbCrLf &
