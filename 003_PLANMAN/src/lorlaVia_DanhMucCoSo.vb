@@ -12,7 +12,7 @@ Public Class lorlaVia_DanhMucCoSo
             Me.grcDanhSach.DataSource = tbl
             Me.grvDanhSach.BestFitColumns()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -20,6 +20,7 @@ Public Class lorlaVia_DanhMucCoSo
     Private Sub btnSua_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles btnSua.ButtonClick
         Try
             Dim item = Me.grvDanhSach.GetFocusedDataRow
+            If IsNothing(item) Then Exit Sub
             Dim frm As New lorlaVia_DanhMucCoSo_Item(item)
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
@@ -58,7 +59,7 @@ Public Class lorlaVia_DanhMucCoSo
                 Call Load()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
