@@ -50,6 +50,7 @@ ORDER BY a.Tiet", False, CacheConnect.CacheExpiryTime.FiveMinutes)
 
             grcDanhSach.DataSource = dt
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub btnSua_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles btnSua.ButtonClick
@@ -94,7 +95,7 @@ ORDER BY a.Tiet", False, CacheConnect.CacheExpiryTime.FiveMinutes)
                 Load()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
