@@ -51,7 +51,7 @@ ORDER BY h.Ten_he, a.Nam_hoc, a.Hoc_ky, a.Tiet", False, ESSConnect.CacheConnect.
 
             grcDanhSach.DataSource = tbDanhMuc
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub btnSua_ButtonClick(sender As Object, e As ButtonPressedEventArgs) _
@@ -67,6 +67,7 @@ Handles btnSua.ButtonClick
             If rFm.Tag Then
                 Call Load()
             End If
+            rFm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -80,6 +81,7 @@ Handles btnSua.ButtonClick
             If rFm.Tag Then
                 Call Load()
             End If
+            rFm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -107,7 +109,7 @@ Handles btnSua.ButtonClick
                 Call Load()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
