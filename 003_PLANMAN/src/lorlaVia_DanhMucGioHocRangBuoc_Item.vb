@@ -163,7 +163,7 @@ Public Class lorlaVia_DanhMucGioHocRangBuoc_Item
             Me.Tag = True
             Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
