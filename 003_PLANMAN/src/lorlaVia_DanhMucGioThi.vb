@@ -51,13 +51,16 @@ Public Class lorlaVia_DanhMucGioThi
 
             grcDanhSach.DataSource = dt
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Sub btnSua_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles btnSua.ButtonClick
         Try
             Dim row As DataRow = grvDanhSach.GetFocusedDataRow
+            If IsNothing(row) Then
+                Exit Sub
+            End If
             Dim frm As New lorlaVia_DanhMucGioThi_Item(row)
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
@@ -65,6 +68,7 @@ Public Class lorlaVia_DanhMucGioThi
             If frm.Tag Then
                 Load()
             End If
+            frm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -79,6 +83,7 @@ Public Class lorlaVia_DanhMucGioThi
             If frm.Tag Then
                 Load()
             End If
+            frm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -103,7 +108,7 @@ Public Class lorlaVia_DanhMucGioThi
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -115,5 +120,6 @@ Public Class lorlaVia_DanhMucGioThi
         Dim frm As New lorlaVia_DanhMucKyHieuGioThi
         frm.StartPosition = FormStartPosition.CenterScreen
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 End Class
