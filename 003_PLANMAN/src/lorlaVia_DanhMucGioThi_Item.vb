@@ -79,6 +79,7 @@ Public Class lorlaVia_DanhMucGioThi_Item
             Me.Tag = True
             mdlMsg.Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub dtpTuGio_ValueChanged(sender As Object, e As EventArgs) Handles dtpTuGio.ValueChanged
@@ -104,9 +105,11 @@ Public Class lorlaVia_DanhMucGioThi_Item
             ' the end time back in a loop.
             RemoveHandler Me.nrThoiGian.ValueChanged, AddressOf Me.nrThoiGian_ValueChanged
             ' An end before the start gives a negative length, which is below the default Minimum
-            ' of 0. Without set bounds, lengths over 100 also fail. In both cases the Catch leaves
-            ' the old length. Example: 07:30 to 09:00 gives 90.
-            Me.nrThoiGian.Value = (Me.dtpDenGio.Value - Me.dtpTuGio.Value).TotalMinutes
+            ' of 0, and the Catch then leaves the old length. A length above Maximum raises
+            ' Maximum first. Example: 07:30 to 09:00 gives 90.
+            Dim soPhut As Decimal = CDec((Me.dtpDenGio.Value - Me.dtpTuGio.Value).TotalMinutes)
+            If soPhut > Me.nrThoiGian.Maximum Then Me.nrThoiGian.Maximum = soPhut
+            Me.nrThoiGian.Value = soPhut
         Catch ex As Exception
 
         Finally
