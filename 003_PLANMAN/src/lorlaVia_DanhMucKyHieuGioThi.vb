@@ -26,13 +26,15 @@ Public Class lorlaVia_DanhMucKyHieuGioThi
             grcDanhSach.DataSource = dt
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Sub btnSua_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles btnSua.ButtonClick
         Try
             Dim dr As DataRow = grvDanhSach.GetFocusedDataRow()
+            If IsNothing(dr) Then : Exit Sub : End If
+            If dr("ID") = 0 Then : Exit Sub : End If
             Dim frm As New lorlaVia_DanhMucKyHieuGioThi_Item(dr)
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
@@ -65,7 +67,7 @@ Public Class lorlaVia_DanhMucKyHieuGioThi
                 Load()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
