@@ -68,10 +68,12 @@ Public Class lorlaVia_DanhMucKyHieuGioThi_Item
                 mParam(3) = New SqlClient.SqlParameter("@Ky_hieu", Me.txtKy_hieu.Text.Trim)
                 mParam(4) = New SqlClient.SqlParameter("@Mo_ta", Me.txtMo_ta.Text.Trim)
                 Connect.Execute("INSERT INTO TCT_KyHieuGioThi(Tu_tiet,So_tiet,Den_tiet,Ky_hieu,Mo_ta) VALUES(@Tu_tiet,@So_tiet,@Den_tiet,@Ky_hieu,@Mo_ta)", mParam)
+                Me.btnLuu.Enabled = False
             End If
             Me.Tag = True
             mdlMsg.Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
