@@ -232,7 +232,7 @@ Public Class lorlaVia_DanhSachDotDangKy
                     Exit Sub
                 End If
                 ' The flag is written first, then the log, then the notification. If the
-                ' notification throws, the lock stays set but the grid is not reloaded.
+                ' notification throws, the lock stays set and the grid is reloaded after the error is shown.
                 ESSConnect.Connect.Execute("UPDATE dbo.PLAN_HocKyDangKy_TC SET lock_ds_lop = 1 WHERE Ky_dang_ky = " & r.Item("Ky_dang_ky"))
                 SaveLog(7213, mdlEnumNConst.LoaiSuKien.Sua, gobjUser.UserName & " khóa dữ liệu đợt " & r("Dot") & " học kỳ " & r("Hoc_ky") & " năm học " & r("Nam_hoc") & " - Ky_dang_ky " & r("Ky_dang_ky"))
                 Dim obj As New NotificationParam
@@ -250,7 +250,8 @@ Public Class lorlaVia_DanhSachDotDangKy
                 Load()
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Load()
         End Try
     End Sub
 
@@ -280,7 +281,8 @@ Public Class lorlaVia_DanhSachDotDangKy
                 Load()
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Load()
         End Try
     End Sub
 
