@@ -58,6 +58,7 @@ ORDER BY b.Dot, b.Tu_ngay, a.Dot", luHocKy.EditValue, luNamHoc.Text.Replace("'",
 
             grcDanhSach.DataSource = dt
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -118,7 +119,7 @@ ORDER BY b.Dot, b.Tu_ngay, a.Dot", luHocKy.EditValue, luNamHoc.Text.Replace("'",
                 Call LoadData()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
