@@ -149,7 +149,7 @@ Partial Class lorlaVia_DanhSachDotDangKyDuKien_Item
         '
         'dtpTu_ngay
         '
-        Me.dtpTu_ngay.CustomFormat = "dd/MM/yyyy hh:mm:ss"
+        Me.dtpTu_ngay.CustomFormat = "dd/MM/yyyy HH:mm:ss"
         Me.dtpTu_ngay.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpTu_ngay.Location = New System.Drawing.Point(95, 104)
         Me.dtpTu_ngay.Name = "dtpTu_ngay"
@@ -207,7 +207,7 @@ Partial Class lorlaVia_DanhSachDotDangKyDuKien_Item
         '
         'dtpDen_ngay
         '
-        Me.dtpDen_ngay.CustomFormat = "dd/MM/yyyy hh:mm:ss"
+        Me.dtpDen_ngay.CustomFormat = "dd/MM/yyyy HH:mm:ss"
         Me.dtpDen_ngay.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpDen_ngay.Location = New System.Drawing.Point(379, 104)
         Me.dtpDen_ngay.Name = "dtpDen_ngay"
