@@ -82,7 +82,7 @@ Public Class lorlaVia_DanhSachDotDangKyDuKien_Item
                 getGlobalNamHoc = CStr(luNamHoc.EditValue)
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Lỗi: " & ex.ToString(), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -92,6 +92,7 @@ Public Class lorlaVia_DanhSachDotDangKyDuKien_Item
 
     Private Sub btnLuu_Click(sender As Object, e As EventArgs) Handles btnLuu.Click
         Try
+            ErrorProvider1.Clear()
             If Not IsNumeric(luDot.EditValue) Then
                 ErrorProvider1.SetError(luDot, "Không được bỏ trống")
                 Exit Sub
@@ -146,6 +147,7 @@ Public Class lorlaVia_DanhSachDotDangKyDuKien_Item
             End If
             Me.Tag = True
             MessageBox.Show("Thành công ./.", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Me.Close()
         Catch ex As Exception
             MessageBox.Show("Lỗi: " & ex.ToString(), "Erro", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
