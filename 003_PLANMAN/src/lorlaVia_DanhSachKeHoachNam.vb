@@ -26,7 +26,7 @@ Public Class lorlaVia_DanhSachKeHoachNam
             End If
             grcDanhSachNam.DataSource = dt
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -42,21 +42,24 @@ Public Class lorlaVia_DanhSachKeHoachNam
             End If
             grcDanhSachTuan.DataSource = dt
         Catch ex As Exception
-
+            grcDanhSachTuan.DataSource = Nothing
+            grvDanhSachTuan.ViewCaption = "Kế hoạch tuần"
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Sub btnKeHoachNam_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles btnKeHoachNam.ButtonClick
         Try
-            Dim frm As New frmLapKeHoachNamCreate
-            frm.ShowDialog(khLop)
-            ' Only log and reload when the dialog reports OK.
-            If frm.OK Then
-                SaveLog(731, LoaiSuKien.Them, "Tạo kế hoạch năm " & frm.Nam_hoc)
-                LoadNam()
-            End If
+            Using frm As New frmLapKeHoachNamCreate
+                frm.ShowDialog(khLop)
+                ' Only log and reload when the dialog reports OK.
+                If frm.OK Then
+                    SaveLog(731, LoaiSuKien.Them, "Tạo kế hoạch năm " & frm.Nam_hoc)
+                    LoadNam()
+                End If
+            End Using
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
