@@ -96,6 +96,7 @@ Public Class lorlaVia_DichChuyenTuan
             Dim display As Integer = 0
             Dim display_ As Integer = 0
             Dim abc As Integer = 0
+            Dim loiDauTien As Exception = Nothing
             ' The Finally block closes this wait form whether the shift succeeds or throws.
             DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
             DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormCaption("Đang nạp dữ liệu cần xử lý")
@@ -151,6 +152,7 @@ Public Class lorlaVia_DichChuyenTuan
                                             & "     WHERE ID_kh_lop = " & item("ID_kh_lop") & " END")
 
                 Catch ex As Exception
+                    If loiDauTien Is Nothing Then loiDauTien = ex
                 End Try
             Next
             '------KẾ HOẠCH MÔN HỌC từ DtableKeHoachMonHoc
@@ -176,6 +178,7 @@ Public Class lorlaVia_DichChuyenTuan
                                             & "     WHERE ID_kh_mon_ct = " & item("ID_kh_mon_ct") & " END")
 
                 Catch ex As Exception
+                    If loiDauTien Is Nothing Then loiDauTien = ex
                 End Try
             Next
 
@@ -208,6 +211,7 @@ Public Class lorlaVia_DichChuyenTuan
                                     & "     UPDATE plan_sukientinchi_TC_khaubai SET Tuan_thu = Tuan_thu + " & DeltaTuan & " WHERE ID_su_kien = " & item("ID") & " END")
 
                 Catch ex As Exception
+                    If loiDauTien Is Nothing Then loiDauTien = ex
                 End Try
             Next
 
@@ -260,14 +264,15 @@ Public Class lorlaVia_DichChuyenTuan
                                 & " PLAN_KeHoachNam d ON d.Nam_hoc = c.Nam_hoc JOIN " _
                                 & " PLAN_KeHoachTuan e ON e.ID_kh = d.ID_kh AND e.Tuan_thu = f.Den_tuan")
             Catch ex As Exception
-
+                If loiDauTien Is Nothing Then loiDauTien = ex
             End Try
+            If loiDauTien IsNot Nothing Then Throw loiDauTien
             ' The log stores the signed delta and the raw ID list as passed in.
             SaveLog(733, LoaiSuKien.Sua, gobjUser.UserName + " dịch chuyển " & DeltaTuan & " tuần kế hoạch của lớp: " & mID_lops)
             Thongbao("Thành công!! Bạn hãy tải lại các dữ liệu liên quan để kiểm tra", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
 
         Catch ex As Exception
-            ' Errors outside the per-row Try blocks end up here, including a bad ID list from
+            ' Errors end up here, including the first per-row error and a bad ID list from
             ' DanhSachID.
             MessageBox.Show(ex.Message)
         Finally
