@@ -140,7 +140,9 @@ ORDER BY b.Tuan_thu", False, CacheConnect.CacheExpiryTime.seconds_300)
         Dim rows = dtSk.Select($"ID_lop_tc = {drSk("ID_lop_tc")} AND ID = {drSk("ID")}")
         If rows.Length > 0 Then
             For Each r In rows
-                r.ItemArray = drSk.ItemArray
+                For Each sCol In {"Tu_nam_new", "Den_nam_new", "Tu_tuan_new", "Den_tuan_new", "Tu_ngay_new", "Den_ngay_new", "Ghi_chu_quet", "Changed"}
+                    r(sCol) = drSk(sCol)
+                Next
             Next
         End If
     End Sub
@@ -228,7 +230,7 @@ ORDER BY b.Tuan_thu", False, CacheConnect.CacheExpiryTime.seconds_300)
     End Sub
     Private Sub btnLuu_Click(sender As Object, e As EventArgs) Handles btnLuu.Click
         Try
-            ' Before any load there is no DataView, so the cast throws and the empty catch ends
+            ' Before any load there is no DataView, so the cast throws and the catch ends
             ' the click with no effect.
             Dim dt = CType(grvDanhSach.DataSource, DataView).ToTable
             ' Only Changed = 1 rows are saved; Changed = 2 rows are left for manual editing. The
@@ -266,6 +268,10 @@ ORDER BY b.Tuan_thu", False, CacheConnect.CacheExpiryTime.seconds_300)
             SplashScreenManager.CloseForm(False)
             MessageBox.Show("Hoàn thành", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
+            If TypeOf grvDanhSach.DataSource Is DataView Then
+                SplashScreenManager.CloseForm(False)
+                MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
 
         Finally
             SplashScreenManager.CloseForm(False)
