@@ -27,6 +27,7 @@ Public Class lorlaVia_DienBienDiTruyen
             frmXemThoiKhoaBieuTinChi.StartPosition = FormStartPosition.CenterScreen
             frmXemThoiKhoaBieuTinChi.ShowDialog()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
