@@ -192,7 +192,7 @@ Public Class lorlaVia_DotDangKyNew
                 obj.Mo_ta_chi_tiet = txtMo_ta_chi_tiet.Text.Trim
                 obj.Tu_nam = CInt(luTuNam.EditValue)
                 obj.Den_nam = CInt(luDenNam.EditValue)
-                If IsNumeric(luHocKy.EditValue) Then obj.ID_phan_loai = CInt(luID_phan_loai.EditValue)
+                If IsNumeric(luID_phan_loai.EditValue) Then obj.ID_phan_loai = CInt(luID_phan_loai.EditValue)
 
                 Dim ret As Integer = 0
                 ' No source row means a new period. Otherwise the update is keyed on the row's
