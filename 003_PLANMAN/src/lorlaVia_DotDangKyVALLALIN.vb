@@ -65,7 +65,7 @@ Public Class lorlaVia_DotDangKyVALLALIN
             chkChon_dang_ky.Checked = mdr("Chon_dang_ky")
             chkHoc_tu_nguyen.Checked = mdr("Hoc_tu_nguyen")
             chkKy_phu.Checked = mdr("Ky_phu")
-            txtMo_ta_chi_tiet.Text = mdr("Mo_ta_chi_tiet")
+            txtMo_ta_chi_tiet.Text = mdr("Mo_ta_chi_tiet").ToString
             If mdr.Table.Columns.Contains("Khoa_xep_TKB") Then
                 ' The column is optional in the row passed in, so it is read only when present.
                 chkKhoaXepTKB.Checked = mdr("Khoa_xep_TKB").ToString
@@ -101,6 +101,8 @@ Public Class lorlaVia_DotDangKyVALLALIN
                         hoi = mdlMsg.Thongbao("Thời gian học kỳ này đã tồn tại bạn có muốn cập nhật thời gian học cho học kỳ này không ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, "Thông báo")
                         If hoi = MsgBoxResult.Yes Then
                             mcls.CapNhat_ESSHocKyDangKyVALLALIN(item)
+                        Else
+                            Exit Sub
                         End If
                     Else
                         ky_dang_ky = mcls.ThemMoi_ESSHocKyDangKyVALLALIN(item)
