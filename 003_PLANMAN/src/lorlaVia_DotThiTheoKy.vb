@@ -14,7 +14,7 @@ Public Class lorlaVia_DotThiTheoKy
     End Sub
 
     Private Sub LoadData()
-        ' Any error is swallowed, with no message, and the grid keeps its previous data.
+        ' Any error is shown in a message, and the grid keeps its previous data.
         Try
             If Not mLoad Then Exit Sub
 
@@ -48,7 +48,7 @@ Public Class lorlaVia_DotThiTheoKy
 
             grvDanhSach.BestFitColumns()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
