@@ -32,7 +32,7 @@ Public Class lorlaVia_DuyetDangKyNganhHai
         Try
             ExportGirdControlToFile(grcDanhSach)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
