@@ -18,6 +18,7 @@ Public Class lorlaVia_DuyetDayBu
             grcDanhSach_DangKy_ChuaDuyet.DataSource = bllTKB.HienThi_DanhSach_DangKy_DayBu(0, cmbHocKy.Text.Trim(), cmbNamHoc.Text.Trim()).DefaultView
             grcDanhSach_DangKy_DaDuyet.DataSource = bllTKB.HienThi_DanhSach_DangKy_DayBu(2, cmbHocKy.Text.Trim(), cmbNamHoc.Text.Trim()).DefaultView
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -37,6 +38,7 @@ Public Class lorlaVia_DuyetDayBu
             ' Reloads both grids; with term or year blank it only shows the prompt.
             SimpleButton1_Click(sender, e)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -51,6 +53,7 @@ Public Class lorlaVia_DuyetDayBu
             bllTKB.CapNhat_DangKy_DayBu(0, "", "", ID)
             SimpleButton1_Click(sender, e)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
