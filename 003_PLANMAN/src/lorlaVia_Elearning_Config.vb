@@ -45,6 +45,7 @@ Public Class lorlaVia_Elearning_Config
     ''' </summary>
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
 
+        Dim loiBuoiSang As Boolean = False
         Try
             ' Exit Sub here also skips the afternoon block below.
             If cmbThu.Text.Trim = "" Then
@@ -61,8 +62,8 @@ Public Class lorlaVia_Elearning_Config
                 For i As Integer = 0 To dBaigiang.Rows.Count - 1
                     ' Free accounts are re-queried on each pass because the previous UPDATE took
                     ' one out of the free set. Group 1 avoids any account held by groups 1-3 that
-                    ' day. If no account is free, Rows(0) throws, and the empty Catch ends the
-                    ' morning block without a message.
+                    ' day. If no account is free, Rows(0) throws, and the Catch shows the error
+                    ' and ends the morning block.
                     Sqlcmd = "SELECT * FROM E_DanhMuc_Email_Zoom WHERE ID_email not in (SELECT ID_email FROM E_Baigiang WHERE Da_hoc=0 AND Thu=" & cmbThu.Text.Trim & " AND Group_Mail <=3)"
                     Dim dEmail As DataTable = clsDm.LoadDanhMuc(Sqlcmd)
                     Sqlcmd = "UPDATE E_Baigiang SET ID_Email=" & dEmail.Rows(0)("ID_Email") & " WHERE Da_hoc=0 AND ID=" & dBaigiang.Rows(i)("ID")
@@ -105,11 +106,12 @@ Public Class lorlaVia_Elearning_Config
                 End If
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
+            loiBuoiSang = True
         End Try
         ' The afternoon follows the same scheme. Group 4 avoids accounts of groups 4-6, group 5
         ' avoids 4-5, and group 6 reuses group 5's accounts first. The success message appears
-        ' only if this block finishes.
+        ' only if both blocks finish.
         Try
             Dim clsDm As New DanhMuc_Bussines
             Dim objPl_KehoachTuan As New ChuongTrinhDaoTao_Bussines(0, 0)
@@ -155,9 +157,9 @@ Public Class lorlaVia_Elearning_Config
                     clsDm.Execute(Sqlcmd)
                 Next
             End If
-            Thongbao("Cập nhật thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            If Not loiBuoiSang Then Thongbao("Cập nhật thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
