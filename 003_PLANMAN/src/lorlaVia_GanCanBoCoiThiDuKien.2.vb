@@ -179,6 +179,8 @@ WHERE a.ID_dot_thi = {0}", luDot.EditValue), False, CacheConnect.CacheExpiryTime
                             ' quota row, the -2 percentage, total and Định mức rows, and the 0
                             ' placeholder, so none of them count toward the column totals.
                             If druse("ID_gan_cb") > 0 Then
+                                ' Total registered across all units, used for the Định mức row.
+                                iPhanTram += CInt(druse("Tong"))
                                 If Not String.IsNullOrEmpty(druse("DK." & dr("ID_dv").ToString()).ToString) Then
                                     iSoLuong += druse("DK." & dr("ID_dv").ToString())
                                 End If
@@ -190,7 +192,7 @@ WHERE a.ID_dot_thi = {0}", luDot.EditValue), False, CacheConnect.CacheExpiryTime
                         ' last unit is kept.
                         drSoLuong("Tong") = SumRow(drSoLuong)
 
-                        drTiLe("DK." & dr("ID_dv").ToString()) = (iSoLuong * drSoLuongDaDuocPhanCong("Tong")) / 100
+                        drTiLe("DK." & dr("ID_dv").ToString()) = (CDbl(drTiLePhanCong("DK." & dr("ID_dv").ToString())) * iPhanTram) / 100
 
                         drTiLe("Tong") = SumRow(drTiLe)
                     Next
