@@ -280,7 +280,7 @@ WHERE a.ID_dot_thi = {0}", luDot.EditValue), False, ESSConnect.CacheConnect.Cach
 
                                 ' The drop must land on the name or code column, and the dragged
                                 ' row must carry ID_cb, i.e. come from a staff list.
-                                If drKhaiBao.Table.Columns.Contains("ID_cb") And (objInfo.Column.FieldName.ToString = "Ho_ten" Or objInfo.Column.FieldName.ToString = "Ma_cb") Then
+                                If drKhaiBao.Table.Columns.Contains("ID_cb") AndAlso objInfo.Column IsNot Nothing AndAlso (objInfo.Column.FieldName.ToString = "Ho_ten" Or objInfo.Column.FieldName.ToString = "Ma_cb") Then
                                     Dim rHandle = objInfo.RowHandle
                                     Dim ID_gan_du_kien As Integer = grvDanhSachKhaiBao.GetRowCellValue(rHandle, "ID_gan_du_kien")
                                     Dim ID_gan_cb_ct As Integer = 0
@@ -337,6 +337,7 @@ WHERE a.ID_dot_thi = {0}", luDot.EditValue), False, ESSConnect.CacheConnect.Cach
             ' the slots of the same session.
             grvDanhSachKhaiBao.AddNewRow()
             grvDanhSachKhaiBao.SetRowCellValue(DevExpress.XtraGrid.GridControl.NewItemRowHandle, grvDanhSachKhaiBao.Columns("ID_gan_cb"), dr("ID_gan_cb"))
+            grvDanhSachKhaiBao.SetRowCellValue(DevExpress.XtraGrid.GridControl.NewItemRowHandle, grvDanhSachKhaiBao.Columns("ID_gan_du_kien"), dr("ID_gan_du_kien"))
             grvDanhSachKhaiBao.SetRowCellValue(DevExpress.XtraGrid.GridControl.NewItemRowHandle, grvDanhSachKhaiBao.Columns("ID_gan_cb_ct"), ID_gan_cb_ct)
             grvDanhSachKhaiBao.SetRowCellValue(DevExpress.XtraGrid.GridControl.NewItemRowHandle, grvDanhSachKhaiBao.Columns("Ten_dv"), dr("Ten_dv"))
             grvDanhSachKhaiBao.SetRowCellValue(DevExpress.XtraGrid.GridControl.NewItemRowHandle, grvDanhSachKhaiBao.Columns("Ngay_thi"), dr("Ngay_thi"))
@@ -346,6 +347,7 @@ WHERE a.ID_dot_thi = {0}", luDot.EditValue), False, ESSConnect.CacheConnect.Cach
             ' Add and delete share this log code and are told apart by the event type.
             SaveLog(701037, LoaiSuKien.Them, gobjUser.FullName & " thêm cán bộ dự kiến")
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -365,6 +367,7 @@ WHERE a.ID_dot_thi = {0}", luDot.EditValue), False, ESSConnect.CacheConnect.Cach
             grvDanhSachKhaiBao.DeleteSelectedRows()
             SaveLog(701037, LoaiSuKien.Xoa, gobjUser.FullName & " xóa cán bộ dự kiến")
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
