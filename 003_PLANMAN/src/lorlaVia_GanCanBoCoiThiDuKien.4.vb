@@ -19,8 +19,10 @@ Partial Public Class lorlaVia_GanCanBoCoiThiDuKien
 
             Dim dtDataView As DataTable = mdtGiaoVien.Copy
             If chkHienThiGvKhoa.Checked Then
-                dtDataView.DefaultView.RowFilter = "ID_khoa = " & drData("ID_khoa")
-                dtDataView = dtDataView.DefaultView.ToTable
+                If Not IsDBNull(drData("ID_khoa")) Then
+                    dtDataView.DefaultView.RowFilter = "ID_khoa = " & drData("ID_khoa")
+                    dtDataView = dtDataView.DefaultView.ToTable
+                End If
             End If
 
             grcGiaoVien.DataSource = dtDataView
@@ -48,6 +50,7 @@ Partial Public Class lorlaVia_GanCanBoCoiThiDuKien
             grvDanhSach.ExportToXlsx(MyStream, options)
 
             'Xử dụng thư viện Spire.Xls, load dữ liệu từ MyStream
+            MyStream.Position = 0
             exDataBook.LoadFromStream(MyStream)
             mWorksheet = exDataBook.Worksheets(0)
             mWorksheet.Name = "Số lượng"
@@ -55,9 +58,11 @@ Partial Public Class lorlaVia_GanCanBoCoiThiDuKien
             exBook.Worksheets.AddCopy(mWorksheet)
 
             'Sử dụng phương thức ExportToXlsx để xuất dữ liệu của grid view ra mảng byte
+            MyStream.SetLength(0)
             grvDanhSachKhaiBao.ExportToXlsx(MyStream, options)
 
             'Xử dụng thư viện Spire.Xls, load dữ liệu từ MyStream
+            MyStream.Position = 0
             exDataBook.LoadFromStream(MyStream)
             mWorksheet = exDataBook.Worksheets(0)
             mWorksheet.Name = "Chi tiết"
@@ -65,9 +70,11 @@ Partial Public Class lorlaVia_GanCanBoCoiThiDuKien
             exBook.Worksheets.AddCopy(mWorksheet)
 
             'Sử dụng phương thức ExportToXlsx để xuất dữ liệu của grid view ra mảng byte
+            MyStream.SetLength(0)
             grvTongHopGanCanBo.ExportToXlsx(MyStream, options)
 
             'Xử dụng thư viện Spire.Xls, load dữ liệu từ MyStream
+            MyStream.Position = 0
             exDataBook.LoadFromStream(MyStream)
             mWorksheet = exDataBook.Worksheets(0)
             mWorksheet.Name = "Tổng hợp"
@@ -93,6 +100,7 @@ Partial Public Class lorlaVia_GanCanBoCoiThiDuKien
 
 
         Catch ex As Exception
+            mdlMsg.Thongbao("Lỗi: " & ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         Finally
             SplashScreenManager.CloseForm(False)
@@ -166,7 +174,7 @@ Partial Public Class lorlaVia_GanCanBoCoiThiDuKien
             Dim colFieldName As String = e.Column.FieldName
             If colFieldName.Contains("DK.") AndAlso Not isUpdatingCellValue Then
                 Dim soluongDuKien As Object = grvDanhSach.GetRowCellValue(e.RowHandle, colFieldName)
-                If String.IsNullOrEmpty(soluongDuKien) Or soluongDuKien.ToString = "0" Then
+                If String.IsNullOrEmpty(soluongDuKien) OrElse soluongDuKien.ToString = "0" Then
                     Dim IdDonvi As String = colFieldName.Split(".")(1)
                     If drData("ID_gan_cb") = -1 Then
                         Dim sSqlScript As String = String.Format("DELETE TCT_DotThi_CanBoCoiThiDuKienDonVi_DinhMuc WHERE ID_dot_thi = {0} AND ID_dv = {1}", luDot.EditValue, IdDonvi)
@@ -233,6 +241,11 @@ SELECT TOP 1 ID_gan_du_kien FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_gan_
                                 Next
                                 LoadDataChiTietDuKien()
                                 LoadDataTongHop()
+                            Else
+                                ESSConnect.Connect.Execute(String.Format("UPDATE TCT_DotThi_CanBoCoiThiDuKienDonVi SET So_luong = {2} WHERE ID_gan_cb = {0} AND ID_dv = {1}", drData("ID_gan_cb"), IdDonvi, dtChiTiet.Rows.Count))
+                                isUpdatingCellValue = True
+                                grvDanhSach.SetRowCellValue(irow, colFieldName, dtChiTiet.Rows.Count)
+                                isUpdatingCellValue = False
 
                             End If
 
@@ -266,6 +279,7 @@ SELECT TOP 1 ID_gan_du_kien FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_gan_
             LoadDataTongHop()
 
         Catch ex As Exception
+            mdlMsg.Thongbao("Lỗi: " & ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         Finally
             SplashScreenManager.CloseForm(False)
@@ -399,6 +413,7 @@ ORDER BY a.Ngay_thi, tg.Ca, c.ID_loai_phong, a.Tu_tiet, c.So_phong"
                 '' f.Tag = False nghĩa là là ấn nút đóng giá trị không đổi thì không reload
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao("Lỗi: " & ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -407,8 +422,8 @@ ORDER BY a.Ngay_thi, tg.Ca, c.ID_loai_phong, a.Tu_tiet, c.So_phong"
             Dim dtFieldName As DataTable = ESSConnect.Connect.SelectTable(String.Format("SELECT * FROM {0} WHERE UserID = '{1}'", mTableFileName, Replace(CStr(mdlCommon.gobjUser.UserID), "'", "''")), False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
 
             For Each dr As DataRow In dtFieldName.Rows
-                If grvDanhSach.Columns("FieldName") Is Nothing Then
-                    Dim Sql As String = String.Format("DELETE {0} WHERE FieldName = '{1}'", mTableFileName, Replace(CStr(mdlCommon.gobjUser.UserID), "'", "''"))
+                If grvDanhSach.Columns(dr("FieldName").ToString) Is Nothing Then
+                    Dim Sql As String = String.Format("DELETE {0} WHERE FieldName = N'{1}' AND UserID = '{2}'", mTableFileName, Replace(dr("FieldName").ToString, "'", "''"), Replace(CStr(mdlCommon.gobjUser.UserID), "'", "''"))
                     ESSConnect.Connect.Execute(Sql)
                 End If
             Next
@@ -424,6 +439,7 @@ ORDER BY a.Ngay_thi, tg.Ca, c.ID_loai_phong, a.Tu_tiet, c.So_phong"
                 End If
             Next
         Catch ex As Exception
+            mdlMsg.Thongbao("Lỗi: " & ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
