@@ -53,6 +53,7 @@ ORDER BY a.Ngay_thi, a.Tu_tiet +1", luDot.EditValue), False, CacheConnect.CacheE
                 Exit Sub
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
