@@ -128,7 +128,7 @@ Public Class lorlaVia_GanThanhPhanThi
             Dim drLopTinChi As DataRow = grvDanhSach.GetFocusedDataRow
             If IsNothing(drLopTinChi) Then Exit Sub
             '--------------------------------------------------
-            Dim drs() As DataRow = dtChon.Select(String.Format("ID_lop_tc = {0}", drLopTinChi!ID_lop_tc))
+            Dim drs() As DataRow = dtChon.Select(String.Format("ID_mon = {0} AND ID_lop_tc = {1}", drLopTinChi!ID_mon, drLopTinChi!ID_lop_tc))
             ' The focused class is added to the checked set if it is unchecked. The assignment
             ' therefore applies to every checked class plus the one whose button was pressed.
             If drs.Length = 0 Then
@@ -138,7 +138,7 @@ Public Class lorlaVia_GanThanhPhanThi
             End If
 
             '----------------------------------------------
-            Dim lorlaVia_TCT_ChonThanhPhanThi As New lorlaVia_TCT_ChonThanhPhanThi
+            Using lorlaVia_TCT_ChonThanhPhanThi As New lorlaVia_TCT_ChonThanhPhanThi
             lorlaVia_TCT_ChonThanhPhanThi.StartPosition = FormStartPosition.CenterScreen
             lorlaVia_TCT_ChonThanhPhanThi.ShowDialog()
             ' Changes are made only when the dialog leaves Tag true. Closing it any other way
@@ -187,8 +187,12 @@ Public Class lorlaVia_GanThanhPhanThi
                 grvDanhSachMon_FocusedRowChanged(Nothing, Nothing)
                 grvDanhSach_FocusedRowChanged(Nothing, Nothing)
             End If
+            End Using
 
         Catch ex As Exception
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            grvDanhSachMon_FocusedRowChanged(Nothing, Nothing)
+            grvDanhSach_FocusedRowChanged(Nothing, Nothing)
         End Try
     End Sub
 
@@ -213,6 +217,7 @@ Public Class lorlaVia_GanThanhPhanThi
                 grvDanhSach_FocusedRowChanged(Nothing, Nothing)
             End If
         Catch ex As Exception
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
