@@ -38,9 +38,9 @@ Public Class lorlaVia_GenBangVaCauTrucBang
                         intMinNamHoc = intMinNamHoc - intNamHocBienDo
                         intMaxNamHoc = intMaxNamHoc + intNamHocBienDo
                     End If
-                    ' Fills gaps up to, but not including, intMaxNamHoc, e.g. years {2019, 2021}
-                    ' with padding 1 loop 2018..2021 and add 2018 and 2020.
-                    For i As Integer = intMinNamHoc To intMaxNamHoc - 1
+                    ' Fills gaps up to and including intMaxNamHoc, e.g. years {2019, 2021}
+                    ' with padding 1 loop 2018..2022 and add 2018, 2020 and 2022.
+                    For i As Integer = intMinNamHoc To intMaxNamHoc
                         If dtNamHoc.Select(String.Format("Nam = {0}", i)).Length = 0 Then
                             Dim drNamHoc As DataRow = dtNamHoc.NewRow
                             drNamHoc("Nam") = i
@@ -66,7 +66,7 @@ Public Class lorlaVia_GenBangVaCauTrucBang
                             ESSConnect.Connect.Execute(String.Format("SELECT * INTO {0} FROM {1} WHERE 1 = 0", strNewTableName, strTableName))
                         Else
                             Dim strSqlCauTrucBang, strSqlNewCauTrucBang As String
-                            strSqlCauTrucBang = String.Format("SELECT COLUMN_NAME, DATA_TYPE, CHARACTER_MAXIMUM_LENGTH, IS_NULLABLE, COLUMN_DEFAULT FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = '{0}'", strTableName)
+                            strSqlCauTrucBang = String.Format("SELECT COLUMN_NAME, DATA_TYPE, CHARACTER_MAXIMUM_LENGTH, IS_NULLABLE, COLUMN_DEFAULT, NUMERIC_PRECISION, NUMERIC_SCALE FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = '{0}'", strTableName)
                             strSqlNewCauTrucBang = String.Format("SELECT COLUMN_NAME, DATA_TYPE, CHARACTER_MAXIMUM_LENGTH, IS_NULLABLE, COLUMN_DEFAULT FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = '{0}'", strNewTableName)
                             Dim dtCauTrucBang As DataTable = ESSConnect.Connect.SelectTable(strSqlCauTrucBang, False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
                             Dim dtNewCauTrucBang As DataTable = ESSConnect.Connect.SelectTable(strSqlNewCauTrucBang, False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
@@ -86,12 +86,17 @@ Public Class lorlaVia_GenBangVaCauTrucBang
                                 If arrNewCTB.Length = 1 Then
                                     Dim strSql As String = String.Format("ALTER TABLE dbo.{0} ALTER COLUMN [{1}] {2}", strNewTableName, strColumnName, strDataType)
                                     If strMaxLenght > 0 Then strSql += "(" + strMaxLenght.ToString + ")"
+                                    If strMaxLenght = -1 Then strSql += "(MAX)"
+                                    If strDataType = "DECIMAL" Or strDataType = "NUMERIC" Then strSql += "(" & drCauTrucBang("NUMERIC_PRECISION").ToString & "," & drCauTrucBang("NUMERIC_SCALE").ToString & ")"
                                     If strMaxNull = "NO" Then strSql += " NOT NULL"
                                     ESSConnect.Connect.Execute(strSql)
                                 Else
                                     Dim strSql As String = String.Format("ALTER TABLE dbo.{0} ADD [{1}] {2}", strNewTableName, strColumnName, strDataType)
                                     If strMaxLenght > 0 Then strSql += "(" & strMaxLenght & ")"
+                                    If strMaxLenght = -1 Then strSql += "(MAX)"
+                                    If strDataType = "DECIMAL" Or strDataType = "NUMERIC" Then strSql += "(" & drCauTrucBang("NUMERIC_PRECISION").ToString & "," & drCauTrucBang("NUMERIC_SCALE").ToString & ")"
                                     If strMaxNull = "NO" Then strSql += " NOT NULL"
+                                    If Not String.IsNullOrEmpty(strDefaule) Then strSql += " DEFAULT " + strDefaule
                                     ESSConnect.Connect.Execute(strSql)
                                 End If
                             Next
@@ -144,10 +149,6 @@ Public Class lorlaVia_GenBangVaCauTrucBang
                         Dim arrCreateTable() As DataRow = dtSqlTable.Select(String.Format("[name] = '{0}'", strNewTableName))
                         If arrCreateTable.Length = 1 Then
                             Dim strSql As String = ""
-                            ' The copy is emptied before its rows are read, so a failing query
-                            ' below leaves it empty.
-                            strSql = String.Format("TRUNCATE TABLE {0}", strNewTableName)
-                            ESSConnect.Connect.Execute(strSql)
 
                             ' Only these four source tables have a fill query.
                             Select Case strTableName
@@ -176,7 +177,12 @@ dbo.PLAN_LopTinChi_TC b ON b.ID_lop_tc = a.ID_lop_tc JOIN
 dbo.PLAN_MonTinChi_TC c ON c.ID_mon_tc = b.ID_mon_tc JOIN 
 dbo.PLAN_HocKyDangKy_TC d ON d.Ky_dang_ky = c.Ky_dang_ky 
 WHERE SUBSTRING(d.Nam_hoc,0,5) = {0}", drNamHoc("Nam"))
+                                Case Else
+                                    Continue For
                             End Select
+                            ' The copy is emptied before its rows are read, so a failing query
+                            ' below leaves it empty.
+                            ESSConnect.Connect.Execute(String.Format("TRUNCATE TABLE {0}", strNewTableName))
                             Dim dt1 As DataTable = ESSConnect.Connect.SelectTable(strSql, False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
                             ESSConnect.Connect.WriteToTable(dt1, strNewTableName)
                         End If
@@ -184,7 +190,7 @@ WHERE SUBSTRING(d.Nam_hoc,0,5) = {0}", drNamHoc("Nam"))
                 End If
             Next
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
