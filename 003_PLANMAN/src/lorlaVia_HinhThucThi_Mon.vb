@@ -52,7 +52,8 @@ Public Class lorlaVia_HinhThucThi_Mon
             getGlobalHocKy = cmbHoc_ky.SelectedValue
             getGlobalNamHoc = cmbNam_hoc.SelectedValue
         Catch ex As Exception
-
+            luDot.Properties.DataSource = Nothing
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
@@ -121,7 +122,7 @@ Public Class lorlaVia_HinhThucThi_Mon
                     If CInt(Row.Item("So_phut_thi").ToString) = 0 Then
                         Dim sName As DataRow() = dtMonHocMacDinhKhiMo.Select("ID_mon = " & Row.Item("ID_mon"))
                         If sName.Length() > 0 Then
-                            If sName(0).Item("So_phut_thi") > 0 Then
+                            If Not IsDBNull(sName(0).Item("So_phut_thi")) AndAlso sName(0).Item("So_phut_thi") > 0 Then
                                 Row.Item("So_phut_thi") = sName(0).Item("So_phut_thi")
                                 CoUpdate = True
                             Else
@@ -131,7 +132,7 @@ Public Class lorlaVia_HinhThucThi_Mon
 TimTrongDanhMuc:
                             Dim sName1 As DataRow() = dtMonHocMacDinh.Select("ID_mon = " & Row.Item("ID_mon"))
                             If sName1.Length() > 0 Then
-                                If sName1(0).Item("So_phut_thi") > 0 Then
+                                If Not IsDBNull(sName1(0).Item("So_phut_thi")) AndAlso sName1(0).Item("So_phut_thi") > 0 Then
                                     Row.Item("So_phut_thi") = sName1(0).Item("So_phut_thi")
                                     CoUpdate = True
                                 End If
@@ -182,6 +183,7 @@ TimTrongDanhMuc:
             If Not mLoadHocKyNamHoc Then Exit Sub
             Dim idDot As Integer = CInt(luDot.EditValue)
             Dim dt As DataView = grvDanhSach.DataSource
+            Dim dsLoi As New System.Text.StringBuilder
             For i As Integer = 0 To dt.Count - 1
                 If IsNumeric(dt(i).Item("ID_hinh_thuc").ToString) And IsNumeric(dt(i).Item("So_phut_thi").ToString) Then
                     Try
@@ -191,11 +193,15 @@ TimTrongDanhMuc:
                         Connect.Execute(String.Format("UPDATE TCT_DotThi_Mon SET ID_hinh_thuc = {0}, So_phut_thi = {1} WHERE ID_mon = {2} AND ID_dot_thi = {3} AND [Group] = {4} AND ID_thanh_phan_thi = {5}",
                                                       CInt(dt(i).Item("ID_hinh_thuc").ToString), CInt(dt(i).Item("So_phut_thi").ToString), idMonHoc, idDot, idGroup, idThanhPhan))
                     Catch ex As Exception
-
+                        dsLoi.AppendLine(dt(i).Item("Ky_hieu").ToString & ": " & ex.Message)
                     End Try
                 End If
             Next
-            Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            If dsLoi.Length > 0 Then
+                MessageBox.Show(dsLoi.ToString, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Else
+                Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            End If
         Catch ex As Exception
 
         End Try
