@@ -31,6 +31,7 @@ Public Class lorlaVia_HinhThucThi_Phong
             Dim _list = Connect.SelectTable(sCommand, False, CType(300, CacheConnect.CacheExpiryTime))
             grcDanhSach.DataSource = _list
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -46,7 +47,7 @@ Public Class lorlaVia_HinhThucThi_Phong
             Next
             Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
