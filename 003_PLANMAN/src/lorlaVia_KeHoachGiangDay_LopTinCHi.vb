@@ -368,9 +368,11 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
             dt.Columns.Add(New DataColumn("Ca_hoc"))
             dt.Columns.Add(New DataColumn("ID_lop_tc", GetType(Int32)))
             Dim nr As DataRow
+            Dim locGoc As String = mdv.RowFilter
+            mdv = New DataView(mdv.Table, "", mdv.Sort, DataViewRowState.CurrentRows)
             For i As Int32 = 0 To data.Rows.Count - 1
-                ' This sets RowFilter on the caller's view and leaves it there. After the loop,
-                ' that view shows only the last ID matched.
+                ' Each ID is looked up in an unfiltered copy of the caller's view; the caller's
+                ' filter is put on the table returned, so a later filter replaces it.
                 mdv.RowFilter = "ID_lop_tc=" & data.Rows(i)("ID_lop_tc")
 
                 If mdv.Count > 0 Then
@@ -417,6 +419,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
                     dt.Rows.Add(nr)
                 End If
             Next
+            dt.DefaultView.RowFilter = locGoc
             Return dt
         Else
             Return Nothing
@@ -427,7 +430,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
     ''' <summary>
     ''' Builds a table of the term's credit classes that do not appear in PLAN_PhamViDangKyLop_TC.
     ''' The combo values only decide whether this runs; the query does not filter by them. RowFilter
-    ''' on mdv is left set, as in the helper above.
+    ''' on mdv is left set.
     ''' </summary>
     Public Function dt_LopTinChi_KhongTheo_KhoaChuyenNganh(ByVal mdv As DataView) As DataTable
         If cmbID_chuyen_nganh.Text <> "" Or cmbKhoa_hoc.Text <> "" Then
@@ -946,8 +949,8 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
 
     ''' <summary>
     ''' Sets periods per week, start date and end date for every row in the grid's current view, one
-    ''' UPDATE per class. Rows with an empty or zero Tong_tiet are skipped. The Catch is empty, so
-    ''' an error stops the loop silently and the rows already updated stay changed.
+    ''' UPDATE per class. Rows with an empty or zero Tong_tiet are skipped. An error stops the loop
+    ''' with a message, and the rows already updated stay changed.
     ''' </summary>
     Private Sub cmdLap_KeHoachTuDong_Click(sender As System.Object, e As System.EventArgs) Handles cmdLap_KeHoachTuDong.Click
         Try
@@ -960,7 +963,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
             Dim SQL As String = "SELECT * FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky=" & mKy_dang_ky
             data = classDanhMuc.LoadDanhMuc(SQL)
             ' Assumes the opened term has a row in PLAN_HocKyDangKy_TC. With no row, this throws
-            ' and the empty Catch ends the run without a message.
+            ' and the Catch ends the run with the error message.
             mTu_ngay = data.Rows(0)("Tu_ngay")
             Dim nKetthuc As DateTime = data.Rows(0)("Den_ngay")
             mDen_ngay = nKetthuc
@@ -991,10 +994,9 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
                             soTuan = soTuan + 1
                         End If
                         ngayketthuc = Lay_DenNgay(soTuan)
-                        ' SQL Server style 103 reads dd/mm/yyyy. The Date values are concatenated
-                        ' in their current-culture form, so that form must put the day first for
-                        ' these dates to be stored as intended.
-                        SQL = "UPDATE PLAN_LOPTINCHI_TC SET So_tiet_tuan=" & socaTuan & ", Tu_ngay=convert(date,'" & mTu_ngay.Date & "',103), Den_ngay=convert(date,'" & ngayketthuc.Date & "',103) WHERE ID_lop_tc=" & dv(i)("ID_lop_tc")
+                        ' SQL Server style 103 reads dd/mm/yyyy. The Date values are written in
+                        ' that form regardless of the current culture.
+                        SQL = "UPDATE PLAN_LOPTINCHI_TC SET So_tiet_tuan=" & socaTuan & ", Tu_ngay=convert(date,'" & mTu_ngay.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',103), Den_ngay=convert(date,'" & ngayketthuc.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',103) WHERE ID_lop_tc=" & dv(i)("ID_lop_tc")
                         classDanhMuc.Execute(SQL)
                     End If
                 End If
@@ -1005,6 +1007,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
             Thongbao("Xếp kế hoạch lớp  tự động thành công !", MsgBoxStyle.Information, "Thông báo")
 
         Catch ex As Exception
+            Thongbao(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -1114,10 +1117,9 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
         Try
             If txtSearch.Text.Trim.Length > 0 Then
 
-                Dim dt As DataTable = fg.DataSource
-                Dim dv As DataView = dt.DefaultView
-                dv.RowFilter = "Ten_hoc_phan LIKE '" & txtSearch.Text.Trim & "%' OR Ky_hieu LIKE '" & txtSearch.Text.Trim & "%' "
-                Dim dt1 As DataTable = dv.ToTable(True, New String() {"Ten_hoc_phan"})
+                Dim dv As DataView = fg.DataSource
+                dv.RowFilter = "Ten_mon LIKE '" & txtSearch.Text.Trim & "%' OR Ky_hieu LIKE '" & txtSearch.Text.Trim & "%' "
+                Dim dt1 As DataTable = dv.ToTable(True, New String() {"Ten_mon"})
                 Dim dt2 As DataTable = dv.ToTable(True, New String() {"Ky_hieu"})
             End If
         Catch ex As Exception
@@ -1127,8 +1129,8 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
 
     ''' <summary>
     ''' The search text is prefix-matched on Ten_mon or Ky_hieu, with single quotes doubled for the
-    ''' filter syntax. show_lop_All may then rebuild from this filtered view, and its helpers
-    ''' overwrite the filter.
+    ''' filter syntax. show_lop_All may then rebuild from this filtered view, and the
+    ''' unassigned-class helper overwrites the filter.
     ''' </summary>
     Private Sub btnSearch_Click(sender As System.Object, e As System.EventArgs) Handles btnSearch.Click
         Try
@@ -1148,10 +1150,11 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
     End Sub
 
     ''' <summary>
-    ''' plan must already exist; only Reload_TheoKhoa_CN and cmdLuu_Click create it. This handler
-    ''' has no Try block.
+    ''' Does nothing until plan exists; only Reload_TheoKhoa_CN and cmdLuu_Click create it. This
+    ''' handler has no Try block.
     ''' </summary>
     Private Sub cmdGanGiangVien_Click(sender As System.Object, e As System.EventArgs) Handles cmdGanGiangVien.Click
+        If plan Is Nothing Then Exit Sub
         Dim frm As New lorlaVia_PhanGiangVienGiangDay
         frm.ShowDialog(plan.DanhSachLopTinChi_TC())
         Reload_TheoKhoa_CN()
@@ -1177,6 +1180,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
     End Sub
 
     Private Sub cmdGanGiangVienChinh_Click(sender As System.Object, e As System.EventArgs) Handles cmdGanGiangVienChinh.Click
+        If plan Is Nothing Then Exit Sub
         Dim frm As New lorlaVia_PhanGiangVienGiangDay
         frm.ShowDialog(plan.DanhSachLopTinChi_TC())
         Reload_TheoKhoa_CN()
@@ -1232,7 +1236,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
     ''' <summary>
     ''' Adds frm.So_lop classes to the subject of the selected row, copying its student counts and
     ''' dates. The selected row must be a data row. For example, with 3 existing classes and 2 to
-    ''' add, STT becomes 4 and 5 and the names end in " (N04)" and " (N05)". Failures are swallowed,
+    ''' add, STT becomes 4 and 5 and the names end in " (N04)" and " (N05)". Failures are reported,
     ''' and classes already inserted stay.
     ''' </summary>
     Private Sub cmdThemLopTinChi_Click(sender As System.Object, e As System.EventArgs) Handles cmdThemLopTinChi.Click
@@ -1298,7 +1302,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         End Try
     End Sub
 
@@ -1328,12 +1332,12 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
             ' ID_mon_tc is read from the grid after the DELETE but before the reload, while the
             ' selected row is still bound. Moving the reload above this line would read a
             ' different row.
-            SQL = "SELECT ID_lop_tc FROM PLAN_LOPTINCHI_TC WHERE ID_mon_tc=" & fg.GetData(fg.RowSel, "ID_mon_tc")
+            SQL = "SELECT ID_lop_tc FROM PLAN_LOPTINCHI_TC WHERE ID_mon_tc=" & fg.GetData(fg.RowSel, "ID_mon_tc") & " ORDER BY STT_LOP, ID_lop_tc"
             Dim d1 As DataTable = classDM.LoadDanhMuc(SQL)
 
 
-            ' The query has no ORDER BY, so the new numbering follows whatever order the database
-            ' returns.
+            ' The query orders by the current STT_LOP, so the remaining classes keep their
+            ' relative order.
             For i As Int32 = 0 To d1.Rows.Count - 1
                 SQL = "UPDATE PLAN_LOPTINCHI_TC SET STT_LOP=" & (i + 1) & " WHERE ID_lop_tc=" & d1.Rows(i)("ID_lop_tc")
                 classDM.Execute(SQL)
@@ -1344,7 +1348,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
             Thongbao("Bạn đã xóa lớp tín chỉ thành công !", MsgBoxStyle.Information, "Thông báo")
 
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         End Try
     End Sub
 
