@@ -165,7 +165,7 @@ Public Class lorlaVia_KeHoachMonChiTietLienThong
             dtTuan.Columns.Add("Den_ngay_chuan", GetType(Date))
             Dim STT As Integer = 1
             Dim ngaybd_ As Date = NgayBD
-            Dim ngaykt_ As Date = ngaybd_.AddDays(1)
+            Dim ngaykt_ As Date = ngaybd_
             ' Splits the chosen range into rows that each end on a Sunday. TT numbers them from 1
             ' and names the grid column "T.<TT>". Days after the last Sunday before the end date
             ' form no row. Example: a range starting on a Wednesday gives week 1 with Tu_ngay on
@@ -527,7 +527,7 @@ Public Class lorlaVia_KeHoachMonChiTietLienThong
 
     Private Sub btnCapNhatSoLopThucHanh_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCapNhatSoLopThucHanh.ItemClick
         Try
-            Dim SoTiet As Int32 = InputBox("Nhập số lớp", "Nhập", grvDanhSach.GetFocusedDataRow("Ly_thuyet").ToString)
+            Dim SoTiet As Int32 = InputBox("Nhập số lớp", "Nhập", grvDanhSach.GetFocusedDataRow("So_top").ToString)
             ESSConnect.Connect.Execute("UPDATE PLAN_KehoachMon SET So_top = " & SoTiet & " WHERE ID_kh_mon = " & grvDanhSach.GetFocusedDataRow("ID_kh_mon"))
             grvDanhSach.SetRowCellValue(grvDanhSach.FocusedRowHandle, "So_top", SoTiet)
         Catch ex As Exception
@@ -537,7 +537,7 @@ Public Class lorlaVia_KeHoachMonChiTietLienThong
 
     Private Sub btnCapNhatSoLopLyThuyet_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCapNhatSoLopLyThuyet.ItemClick
         Try
-            Dim SoTiet As Int32 = InputBox("Nhập số lớp", "Nhập", grvDanhSach.GetFocusedDataRow("Ly_thuyet").ToString)
+            Dim SoTiet As Int32 = InputBox("Nhập số lớp", "Nhập", grvDanhSach.GetFocusedDataRow("So_lop_LT").ToString)
             ESSConnect.Connect.Execute("UPDATE PLAN_KehoachMon SET So_lop_LT = " & SoTiet & " WHERE ID_kh_mon = " & grvDanhSach.GetFocusedDataRow("ID_kh_mon"))
             grvDanhSach.SetRowCellValue(grvDanhSach.FocusedRowHandle, "So_lop_LT", SoTiet)
         Catch ex As Exception
