@@ -25,6 +25,7 @@ Public Class lorlaVia_KeHoachNamDanhSach
             ' Tag stays False when the user exits, telling the caller nothing changed.
             Tag = False
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
