@@ -40,12 +40,19 @@ Public Class lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi
                 SQL = "SELECT ID_dot_thi,Dot_thi FROM PLAN_KeHoachThi_DotThi_Main WHERE Hoc_ky=" & CInt(cmbHoc_ky.Text.Trim) & " AND Nam_hoc='" & cmbNam_hoc.Text.Trim.Replace("'", "''") & "'"
                 Dim dt1 As DataTable = clsDM.LoadDanhMuc(SQL)
                 mdlCommon.FillCombo(cmbID_dot_thi, dt1)
+                ' FillCombo leaves no period chosen, so none is kept from the earlier semester or year.
+                mID_dot_thi = 0
+                lblThoi_Gian_Thi.Text = ""
                 Load_DuLieu(cmbHoc_ky.Text, cmbNam_hoc.Text)
                 mdlCommon.getGlobalHocKy = cmbHoc_ky.SelectedValue
                 mdlCommon.getGlobalNamHoc = cmbNam_hoc.SelectedValue
             End If
         Catch ex As Exception
-
+            cmbID_dot_thi.DataSource = Nothing
+            grdKeHoachThi.DataSource = Nothing
+            mID_dot_thi = 0
+            lblThoi_Gian_Thi.Text = ""
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -81,7 +88,11 @@ Public Class lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi
 
     Private Sub cmbID_dot_thi_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbID_dot_thi.SelectedIndexChanged
         Try
-            If cmbHoc_ky.Text.Trim = "" Or cmbNam_hoc.Text.Trim = "" Or cmbID_dot_thi.Text.Trim = "" Then Return
+            If cmbHoc_ky.Text.Trim = "" Or cmbNam_hoc.Text.Trim = "" Or cmbID_dot_thi.Text.Trim = "" Then
+                mID_dot_thi = 0
+                lblThoi_Gian_Thi.Text = ""
+                Return
+            End If
             If Loader Then
                 'load thoi gian thi theo đợt thi được chọn
                 SQL = "SELECT ID_dot_thi,Dot_thi,Tu_ngay,Den_ngay FROM PLAN_KeHoachThi_DotThi_Main WHERE ID_dot_thi=" & CInt(cmbID_dot_thi.SelectedValue)
@@ -101,7 +112,9 @@ Public Class lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi
 
             End If
         Catch ex As Exception
-
+            mID_dot_thi = 0
+            lblThoi_Gian_Thi.Text = ""
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
