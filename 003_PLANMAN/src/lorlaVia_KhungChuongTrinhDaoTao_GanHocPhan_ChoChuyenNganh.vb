@@ -67,7 +67,7 @@ Public Class lorlaVia_KhungChuongTrinhDaoTao_GanHocPhan_ChoChuyenNganh
                 grcCTDTChiTiet.DataSource = dt.DefaultView
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -75,6 +75,7 @@ Public Class lorlaVia_KhungChuongTrinhDaoTao_GanHocPhan_ChoChuyenNganh
         ' Needs a sub-specialisation chosen first, so that the grid holds the view built with the
         ' Mon_chuyen_nganh column.
         Dim dv As DataView = grvCTDTChiTiet.DataSource
+        If dv Is Nothing Then Exit Sub
         Dim clsDanhMuc As New ESS.Bussines.DanhMuc_Bussines
         Dim idxMonDT As Integer = 0
         Dim idxCTDT As Integer = 0
@@ -134,6 +135,7 @@ Public Class lorlaVia_KhungChuongTrinhDaoTao_GanHocPhan_ChoChuyenNganh
                 frm.ShowDialog()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
