@@ -92,7 +92,7 @@ Public Class lorlaVia_KhungChuongTrinhDaoTao_NhomTuChonChung
             If m_ctrl Is Nothing Then
                 m_ctrl = txtSo_nhom_tu_chon_dang_ky
             End If
-        ElseIf CInt(txtSo_nhom_tu_chon_dang_ky.Text.Trim) > CInt(txtSo_nhom_tu_chon_chung.Text.Trim) Then
+        ElseIf IsNumeric(txtSo_nhom_tu_chon_chung.Text.Trim) AndAlso CInt(txtSo_nhom_tu_chon_dang_ky.Text.Trim) > CInt(txtSo_nhom_tu_chon_chung.Text.Trim) Then
             SetErrPro(txtSo_nhom_tu_chon_dang_ky, ErrorProvider1, "Bạn hãy nhập số số nhóm chọn phải <= tổng số số nhóm tự chọn !", ErrorIconAlignment.MiddleLeft)
             If m_ctrl Is Nothing Then
                 m_ctrl = txtSo_nhom_tu_chon_dang_ky
