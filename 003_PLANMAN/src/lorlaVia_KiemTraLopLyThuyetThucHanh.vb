@@ -25,7 +25,11 @@ Public Class lorlaVia_KiemTraLopLyThuyetThucHanh
                 If dr("isThuc_hanh") Then
                     ' STUFF removes the leading comma that FOR XML PATH('') produces, so ",A,B"
                     ' becomes "A,B". A practice row shows the theory section it points to.
-                    dr("Ten_lop_truc_thuoc") = Connect.SelectTable("SELECT STUFF((SELECT ','+ Ten_lop_hp FROM dbo.PLAN_LopTinChi_TC WHERE Huy_lop = 0 AND ID_lop_tc = " & CLng(dr("ID_lop_lt")) & " FOR XML PATH('')),1,1,'') AS Full__", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
+                    If IsDBNull(dr("ID_lop_lt")) Then
+                        dr("Ten_lop_truc_thuoc") = DBNull.Value
+                    Else
+                        dr("Ten_lop_truc_thuoc") = Connect.SelectTable("SELECT STUFF((SELECT ','+ Ten_lop_hp FROM dbo.PLAN_LopTinChi_TC WHERE Huy_lop = 0 AND ID_lop_tc = " & CLng(dr("ID_lop_lt")) & " FOR XML PATH('')),1,1,'') AS Full__", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
+                    End If
                 Else
                     iIDLopLT = dr("ID_lop_tc")
                     ' A theory row shows the practice sections whose ID_lop_lt points to it.
@@ -45,7 +49,7 @@ Public Class lorlaVia_KiemTraLopLyThuyetThucHanh
                     ' iIDLopLT holds the ID_lop_tc of the last theory row seen in the first loop,
                     ' so this check must run after that loop. The first practice row whose
                     ' ID_lop_lt differs sets the warning caption and ends the scan.
-                    If iIDLopLT <> dr("ID_lop_lt") Then
+                    If IsDBNull(dr("ID_lop_lt")) OrElse iIDLopLT <> dr("ID_lop_lt") Then
                         grvDanhSach.ViewCaption = "Các lớp thực hành không thuộc lớp lý thuyết"
                         Exit For
                     End If
@@ -80,6 +84,7 @@ Public Class lorlaVia_KiemTraLopLyThuyetThucHanh
             If MessageBox.Show("Thao tác này sẽ duyệt " & drTH.Length & " lớp thực hành trên trực thuộc lớp lý thuyết. Xác nhận", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 For Each dr As DataRow In drTH
                     Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_lop_lt = " & CLng(drLT(0)("ID_lop_tc")) & " WHERE ID_lop_tc = " & CLng(dr("ID_lop_tc")))
+                    dr("ID_lop_lt") = drLT(0)("ID_lop_tc")
                 Next
                 Thongbao("Hoàn thành", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 ' Reload reads the links again so the grid and caption show the new state.
@@ -87,7 +92,7 @@ Public Class lorlaVia_KiemTraLopLyThuyetThucHanh
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
