@@ -89,9 +89,9 @@ Public Class lorlaVia_LichPhongTheoTuanThu
                 ' Recursive expansion of each active room loan into one row per day, from
                 ' Ngay_muon up to its Ngay_tra. The anchor keeps only loans that overlap the
                 ' chosen weeks. DATEPART(dw) is turned into 0 = Monday … 6 = Sunday, assuming SQL
-                ' Server's default first weekday of Sunday: Sunday 1 → 6, Tuesday 3 → 1. SQL
-                ' Server's default recursion limit of 100 applies, so a loan longer than 101 days
-                ' makes the whole query fail.
+                ' Server's default first weekday of Sunday: Sunday 1 → 6, Tuesday 3 → 1. The
+                ' statement ends with OPTION (MAXRECURSION 0), so long loans are not cut off by
+                ' the default recursion limit.
                 Dim Query As String = "WITH tableMuonPhong AS ( " & vbCrLf & _
                                                                 "(SELECT ID_muonphong AS ID, 0 ID_lop_tc, a.ID_phong, '' ID_cb, CASE DATEPART(dw, a.Ngay_muon) When 1 Then 6 Else  DATEPART(dw,a.Ngay_muon) -2 End As Thu, " & vbCrLf & _
                                                                 "    a.Tiet_bat_dau Tiet, a.Tiet_ket_thuc - a.Tiet_bat_dau +1 So_tiet,-1 Loai_tiet,0 Da_xep_lich,'' Ghi_chu,a.Ngay_muon Tu_ngay,a.Ngay_muon Den_ngay,0 Tu_tuan, 0 Den_tuan, -1 Ca_hoc,NULL Tu_ngay_dk " & vbCrLf & _
@@ -128,7 +128,8 @@ Public Class lorlaVia_LichPhongTheoTuanThu
                                 "    a.Tu_tiet Tiet, a.So_tiet, -1 Loai_tiet, 0 Da_xep_lich, NULL Ghi_chu, a.Ngay_thi Tu_ngay, a.Ngay_thi Den_ngay, 0 Tu_tuan, 0 Den_tuan, " & vbCrLf & _
                                 "    -1 Ca_hoc,NULL Tu_ngay_dk " & vbCrLf & _
                                 String.Format("    FROM dbo.TCT_DotThi_Phong a WHERE a.ID_phong > 0 And a.Ngay_thi <= '{0}' AND a.Ngay_thi >= '{1}'", ConvertDateToStringSql(CStr(den_ngay)), ConvertDateToStringSql(CStr(tu_ngay))) & vbCrLf & _
-                                ")"
+                                ")" & vbCrLf & _
+                                "OPTION (MAXRECURSION 0)"
 
 
                 Dim tbMuonPhong As DataTable = SelectTable(Query, False, CacheExpiryTime.Sate)
@@ -239,7 +240,7 @@ Public Class lorlaVia_LichPhongTheoTuanThu
             mdlCommon.FillLuTuanThu(luTuTuan, mNam_hoc)
             mdlCommon.FillLuTuanThu(luDenTuan, mNam_hoc)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
@@ -256,7 +257,7 @@ Public Class lorlaVia_LichPhongTheoTuanThu
                 luDenTuan.Properties.DataSource = dtTuTuan.DefaultView.ToTable
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>

@@ -121,6 +121,9 @@ Namespace SqlServerStandIn
         Public Function RewriteStatementTokens(t0 As List(Of Tok)) As List(Of Tok)
             Dim t = StripDbo(t0)
             If t.Count = 0 Then Return t
+            ' SELECT ... OPTION (MAXRECURSION n): PostgreSQL has no query hints and no recursion limit, so the clause goes.
+            Dim iHint = If(t(0).Is_("SELECT", "WITH"), TopIndex(t, 1, t.Count, "OPTION"), -1)
+            If iHint > 0 Then t = t.Take(iHint).ToList()
             If t(0).Is_("WITH") Then
                 If SelfReferencing(t) Then t.Insert(1, W("RECURSIVE"))
                 ' WITH cte AS (...) UPDATE/DELETE/INSERT ...: rewrite the main statement after the CTEs
