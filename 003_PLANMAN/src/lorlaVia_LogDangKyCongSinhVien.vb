@@ -39,6 +39,7 @@ Public Class lorlaVia_LogDangKyCongSinhVien
                 grcDanhSach.DataSource = dataTable
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
