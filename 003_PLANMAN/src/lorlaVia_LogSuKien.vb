@@ -32,7 +32,7 @@ Public Class lorlaVia_LogSuKien
 
     Private Sub LoadData()
         Try
-            Dim Sql As String = String.Format("SELECT CASE WHEN a.Thu < 0 THEN '' ELSE convert(NVARCHAR(1),(a.Thu + 2)) END AS Thu, CASE WHEN a.Tiet < 0 THEN '' ELSE convert(NVARCHAR(1),(a.Tiet +1)) END AS Tiet, 
+            Dim Sql As String = String.Format("SELECT CASE WHEN a.Thu < 0 THEN '' ELSE convert(NVARCHAR(1),(a.Thu + 2)) END AS Thu, CASE WHEN a.Tiet < 0 THEN '' ELSE convert(NVARCHAR(10),(a.Tiet +1)) END AS Tiet, 
 a.*, b.So_phong, c.Ma_cb, c.Ho_ten, d.Ten_loai As Ten_loai_tiet, e.Ten_loai As Ten_loai_doi_tuong_giang_day, 
 CASE a.ActionFlag WHEN 0 THEN N'Khởi tạo' WHEN 1 THEN N'Sửa' ELSE N'Xóa' END AS Loai_log 
 FROM PLAN_SukiensTinChi_TC_Log a LEFT JOIN 
@@ -53,7 +53,7 @@ WHERE 1=1")
             Dim DOS As DataTable = ESSConnect.Connect.SelectTable(Sql, False, CType(300, ESSConnect.CacheConnect.CacheExpiryTime))
             grcDanhSach.DataSource = DOS
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
