@@ -98,7 +98,7 @@ LB1:
                                             ' period counted from zero) and Ca_hoc = 1, because
                                             ' start periods 1 to 5 give Ca_hoc 0 and later ones
                                             ' give 1.
-                                            num_mon_hoc = CInt(CDbl(Arr2.GetValue(1).ToString.Trim) - CDbl(Arr2.GetValue(0).ToString.Trim) + 1)
+                                            num_mon_hoc = CInt(CDbl(Arr2.GetValue(Arr2.Length - 1).ToString.Trim) - CDbl(Arr2.GetValue(0).ToString.Trim) + 1)
                                             kieu_thuc_hanh = CInt(Arr2.GetValue(0) - 1)
                                             If kieu_thuc_hanh < 5 Then kieu_hoc = 0
                                             If kieu_thuc_hanh >= 5 Then kieu_hoc = 1
@@ -123,7 +123,7 @@ LB1:
                                                 id_gv = CStr(tbGv.Rows(0)("ID_cb"))
                                             End If
                                         End If
-                                        tb = "INSERT INTO PLAN_SuKiensTinChi_TC (ID_lop_tc,ID_phong,ID_cb,Ca_hoc,Thu,Tiet,So_tiet,Tu_ngay,Den_ngay) VALUES (" & tb2.Rows(0)("ID_lop_tc") & "," & id_phong & "," & id_gv & "," & kieu_hoc & "," & dayhoc & "," & kieu_thuc_hanh & "," & num_mon_hoc & ",'" & tu_ngay_ & "','" & den_ngay_.Date & "')"
+                                        tb = "INSERT INTO PLAN_SuKiensTinChi_TC (ID_lop_tc,ID_phong,ID_cb,Ca_hoc,Thu,Tiet,So_tiet,Tu_ngay,Den_ngay) VALUES (" & tb2.Rows(0)("ID_lop_tc") & "," & id_phong & "," & id_gv & "," & kieu_hoc & "," & dayhoc & "," & kieu_thuc_hanh & "," & num_mon_hoc & ",'" & tu_ngay_.ToString("yyyyMMdd HH:mm:ss", CultureInfo.InvariantCulture) & "','" & den_ngay_.Date.ToString("yyyyMMdd", CultureInfo.InvariantCulture) & "')"
                                         W.Execute(tb)
                                         ' Registration scope for the course is reset to 0 on every
                                         ' filter. This runs once per scheduled day, and repeating
@@ -146,7 +146,7 @@ LB1:
                             tb = "INSERT INTO PLAN_MONTINCHI_TC (Ky_dang_ky,Ky_hieu_lop_tc,ID_mon,So_tin_chi,He_so,Ly_thuyet,Thuc_hanh,Bai_tap,Bai_tap_lon) VALUES (" & mKy_dang_ky & ",N'" & tb_import.Rows(i)("Ma_HP").ToString.Trim.Replace("'", "''") & "',"
                             ' Weight and hour split are copied from the first programme detail row
                             ' found for the subject.
-                            tb = tb & tb_chung.Rows(0)("ID_mon") & "," & Convert.ToDecimal(tb_import.Rows(i)("So_tin_chi"), CultureInfo.InvariantCulture).ToString(CultureInfo.InvariantCulture) & "," & tb1.Rows(0)("He_so") & "," & tb1.Rows(0)("Ly_thuyet") & "," & tb1.Rows(0)("Thuc_hanh") & "," & tb1.Rows(0)("Bai_tap") & "," & tb1.Rows(0)("Bai_tap_lon") & ")"
+                            tb = tb & tb_chung.Rows(0)("ID_mon") & "," & Convert.ToDecimal(tb_import.Rows(i)("So_tin_chi"), CultureInfo.InvariantCulture).ToString(CultureInfo.InvariantCulture) & "," & Convert.ToString(tb1.Rows(0)("He_so"), CultureInfo.InvariantCulture) & "," & tb1.Rows(0)("Ly_thuyet") & "," & tb1.Rows(0)("Thuc_hanh") & "," & tb1.Rows(0)("Bai_tap") & "," & tb1.Rows(0)("Bai_tap_lon") & ")"
                             W.Execute(tb)
                             ' After creating the course record, this jumps back to the lookup so
                             ' the same import row now takes the section branch and gets its
@@ -159,6 +159,7 @@ LB1:
             ' Any exception ends the import early, and this message is then not shown.
             Thongbao("Đã cập nhật TKB thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
