@@ -90,7 +90,7 @@ Public Class lorlaVia_LopHocPhanTinChi_PhamVi
     End Sub
     ''' <summary>
     ''' Until Load sets this, the training-system and faculty handlers exit early. Filling cmbID_he
-    ''' and presetting mID_he therefore does not cascade. The cohort and major handlers do not check
+    ''' therefore does not cascade; a preset mID_he is cascaded by Load once this is set. The cohort and major handlers do not check
     ''' it.
     ''' </summary>
     Dim Loader As Boolean = False
@@ -107,6 +107,7 @@ Public Class lorlaVia_LopHocPhanTinChi_PhamVi
         End If
         DocThamSoHeThong()
         Loader = True
+        If mID_he <> 0 Then cmbID_he_SelectedIndexChanged(Me.cmbID_he, System.EventArgs.Empty)
         If mEdit Then
             If mdtPhamVi.Rows.Count > 0 Then
                 ' Keep this order. Each assignment fires a handler that fills the next combo, so a
@@ -217,9 +218,6 @@ Public Class lorlaVia_LopHocPhanTinChi_PhamVi
             If Me.cmbKhoa_hoc.SelectedValue > 0 Then
                 strfilter += " and Khoa_hoc=" & Me.cmbKhoa_hoc.SelectedValue
             End If
-            If Me.cmbID_nganh.SelectedValue > 0 Then
-                strfilter += " and ID_nganh=" & Me.cmbID_nganh.SelectedValue
-            End If
             dv.RowFilter = strfilter
 
             FillCombo(Me.cmbID_nganh, dv)
@@ -243,9 +241,6 @@ Public Class lorlaVia_LopHocPhanTinChi_PhamVi
             End If
             If Me.cmbID_nganh.SelectedValue > 0 Then
                 strfilter += " and ID_nganh=" & Me.cmbID_nganh.SelectedValue
-            End If
-            If Me.cmbID_chuyen_nganh.SelectedValue > 0 Then
-                strfilter += " and ID_chuyen_nganh=" & Me.cmbID_chuyen_nganh.SelectedValue
             End If
             dv.RowFilter = strfilter
 
