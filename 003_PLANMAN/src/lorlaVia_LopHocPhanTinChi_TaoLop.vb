@@ -22,6 +22,11 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
     Dim mSo_sv_max As Integer = 0
     Dim mTen_lop_tc As String = ""
     Dim mID_he As Integer = 0
+    Dim mID_khoa As Integer = 0
+    Dim mKhoa_hoc As Integer = 0
+    Dim mID_nganh As Integer = 0
+    Dim mID_chuyen_nganh As Integer = 0
+    Dim mLoc_mon As Boolean = False
     ''' <summary>
     ''' Gates the list handlers. It stays False until Load has filled every combo, so the
     ''' SelectedIndexChanged events raised by FillCombo do not query the course list early. Handlers
@@ -171,6 +176,11 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
         mID_mon = ID_mon
         mSo_hoc_trinh = So_hoc_trinh
         mID_he = ID_he
+        mID_khoa = ID_khoa
+        mKhoa_hoc = khoa_hoc
+        mID_nganh = ID_nganh
+        mID_chuyen_nganh = id_chuyen_nganh
+        mLoc_mon = True
         MyBase.ShowDialog()
     End Sub
     Public Overloads Sub ShowDialog(ByVal dtMonTCInfor As DataTable, ByVal Id_he As Integer, ByVal Ky_dang_ky As Integer)
@@ -196,6 +206,18 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
             If mID_he <> 0 Then
                 cmbID_he.SelectedValue = mID_he
                 cmbID_he.Enabled = False
+            End If
+            If mID_khoa <> 0 Then
+                cmbID_khoa.SelectedValue = mID_khoa
+            End If
+            If mKhoa_hoc <> 0 Then
+                cmbKhoa_hoc.SelectedValue = mKhoa_hoc
+            End If
+            If mID_nganh <> 0 Then
+                cmbID_nganh.SelectedValue = mID_nganh
+            End If
+            If mID_chuyen_nganh <> 0 Then
+                cmbID_chuyen_nganh.SelectedValue = mID_chuyen_nganh
             End If
         End If
         DocThamSoHeThong()
@@ -290,7 +312,7 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                     ' When the form was opened for one course, the grid is narrowed to that course
                     ' and credit count. For example, mID_mon 15 and mSo_hoc_trinh 3 give "ID_mon
                     ' =15 AND so_hoc_trinh=3".
-                    If mID_he <> 0 And mID_mon <> 0 And mSo_hoc_trinh <> 0 Then
+                    If mLoc_mon And mID_he <> 0 And mID_mon <> 0 And mSo_hoc_trinh <> 0 Then
 
                         Dim dv As DataView = dtMonHoc.DefaultView
                         dv.RowFilter = "ID_mon =" & mID_mon & " AND so_hoc_trinh=" & mSo_hoc_trinh
@@ -459,11 +481,10 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                                     ' students over 3 groups gives 13.33. Any rounding is left to
                                     ' the So_sv_min property.
                                     clsLopTinChiTL.So_sv_min = CDbl(txtSo_sv_min.Text) / CDbl(txtSo_nhom.Text)
-                                    ' Rounds the per-group maximum up by adding 0.99 before CInt.
-                                    ' With 100 students and 3 groups, 33.33 + 0.99 = 34.32 gives
-                                    ' 34. With 90 students and 3 groups, 30 + 0.99 = 30.99 gives
-                                    ' 31, because CInt rounds to the nearest whole number.
-                                    clsLopTinChiTL.So_sv_max = CInt(CDbl(txtSo_sv_max.Text) / CDbl(txtSo_nhom.Text) + 0.99)
+                                    ' Rounds the per-group maximum up with Math.Ceiling.
+                                    ' With 100 students and 3 groups, 33.33 gives 34. With 90
+                                    ' students and 3 groups, 30 stays 30.
+                                    clsLopTinChiTL.So_sv_max = CInt(Math.Ceiling(CDbl(txtSo_sv_max.Text) / CDbl(txtSo_nhom.Text)))
                                     clsLopTinChiTL.Tu_ngay = dtpTu_ngay1.Value
                                     clsLopTinChiTL.Den_ngay = dtpDen_ngay1.Value
                                     clsLopTinChiTL.Ca_hoc = cmbCa_hoc1.SelectedValue
@@ -523,7 +544,7 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
             ' combo handlers.
             Dim dv As DataView = grvHocPhanTC.DataSource
             If dv.Count > 0 Then
-                Dim ID_mon_tc As Integer = dv(grvHocPhanTC.FocusedRowHandle)("ID_mon_tc")
+                Dim ID_mon_tc As Integer = grvHocPhanTC.GetFocusedDataRow("ID_mon_tc")
                 If Not mclsMonTC.KiemTra_MonTinChi_TenUpdate(ID_mon_tc, mclsMonTC.Ky_dang_ky, txtTen_lop_tin_chi.Text) Then
                     Dim LopTinChi As New ESSMonTinChi
                     LopTinChi.Ky_hieu_lop_tc = txtTen_lop_tin_chi.Text
@@ -540,9 +561,10 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                     clsPhamVi.Khoa_hoc = cmbKhoa_hoc.SelectedValue
 
                     mclsMonTC.CapNhat_ESSPhamViDangKy(clsPhamVi, ID_mon_tc)
+                    Thongbao("Cập nhật thành công thông tin học phần tín chỉ !")
+                Else
+                    Thongbao("Tên lớp này đã được đặt cho học kỳ này rồi, hãy đặt tên khác")
                 End If
-
-                Thongbao("Cập nhật thành công thông tin học phần tín chỉ !")
             End If
 
         Catch ex As Exception
@@ -575,7 +597,7 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                     Dim Khoa_hoc As Integer = cmbKhoa_hoc.SelectedValue
                     Dim dtMonHoc As DataTable
                     dtMonHoc = (mclsMonTC.HienThi_ESSDanhSachMonTinChi(ID_kien_thuc, Ky_thu, Bat_buoc, Tu_chon, ID_he, ID_khoa, ID_nganh, ID_chuyen_nganh, Khoa_hoc))
-                    If mID_he <> 0 And mID_mon <> 0 And mSo_hoc_trinh <> 0 Then
+                    If mLoc_mon And mID_he <> 0 And mID_mon <> 0 And mSo_hoc_trinh <> 0 Then
                         Dim dv As DataView = dtMonHoc.DefaultView
                         dv.RowFilter = "ID_mon =" & mID_mon & " AND so_hoc_trinh=" & mSo_hoc_trinh
                         grcHocPhanTC.DataSource = dv
@@ -625,7 +647,7 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                     Dim Khoa_hoc As Integer = cmbKhoa_hoc.SelectedValue
                     Dim dtMonHoc As DataTable
                     dtMonHoc = (mclsMonTC.HienThi_ESSDanhSachMonTinChi(ID_kien_thuc, Ky_thu, Bat_buoc, Tu_chon, ID_he, ID_khoa, ID_nganh, ID_chuyen_nganh, Khoa_hoc))
-                    If mID_he <> 0 And mID_mon <> 0 And mSo_hoc_trinh <> 0 Then
+                    If mLoc_mon And mID_he <> 0 And mID_mon <> 0 And mSo_hoc_trinh <> 0 Then
                         Dim dv As DataView = dtMonHoc.DefaultView
                         dv.RowFilter = "ID_mon =" & mID_mon & " AND so_hoc_trinh=" & mSo_hoc_trinh
                         grcHocPhanTC.DataSource = dv
@@ -679,7 +701,7 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                     Dim Khoa_hoc As Integer = cmbKhoa_hoc.SelectedValue
                     Dim dtMonHoc As DataTable
                     dtMonHoc = (mclsMonTC.HienThi_ESSDanhSachMonTinChi(ID_kien_thuc, Ky_thu, Bat_buoc, Tu_chon, ID_he, ID_khoa, ID_nganh, ID_chuyen_nganh, Khoa_hoc))
-                    If mID_he <> 0 And mID_mon <> 0 And mSo_hoc_trinh <> 0 Then
+                    If mLoc_mon And mID_he <> 0 And mID_mon <> 0 And mSo_hoc_trinh <> 0 Then
                         Dim dv As DataView = dtMonHoc.DefaultView
                         dv.RowFilter = "ID_mon =" & mID_mon & " AND so_hoc_trinh=" & mSo_hoc_trinh
                         grcHocPhanTC.DataSource = dv
@@ -740,7 +762,7 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                     Dim Khoa_hoc As Integer = cmbKhoa_hoc.SelectedValue
                     Dim dtMonHoc As DataTable
                     dtMonHoc = (mclsMonTC.HienThi_ESSDanhSachMonTinChi(ID_kien_thuc, Ky_thu, Bat_buoc, Tu_chon, ID_he, ID_khoa, ID_nganh, ID_chuyen_nganh, Khoa_hoc))
-                    If mID_he <> 0 And mID_mon <> 0 And mSo_hoc_trinh <> 0 Then
+                    If mLoc_mon And mID_he <> 0 And mID_mon <> 0 And mSo_hoc_trinh <> 0 Then
 
                         Dim dv As DataView = dtMonHoc.DefaultView
                         dv.RowFilter = "ID_mon =" & mID_mon & " AND so_hoc_trinh=" & mSo_hoc_trinh
