@@ -46,9 +46,9 @@ Public Class lorlaVia_LopHocPhanTinChi_ThemLopTH
                 ' txtSo_nhom still holds its designer default "1" during Load, so the limits are
                 ' divided by 1. CInt rounds to the nearest integer.
                 txtSo_sv_max.Text = CInt(mRowLT("So_sv_max") / CInt(txtSo_nhom.Text.Trim))
-                ' Adding 0.99 before CInt pushes fractional minimums upward. For example, a
-                ' minimum of 25 split over 2 groups gives 12.5 + 0.99 = 13.49, which becomes 13.
-                txtSo_sv_min.Text = CInt(mRowLT("So_sv_min") / CInt(txtSo_nhom.Text.Trim) + 0.99)
+                ' Math.Ceiling pushes fractional minimums upward. For example, a
+                ' minimum of 25 split over 2 groups gives 12.5, which becomes 13.
+                txtSo_sv_min.Text = CInt(Math.Ceiling(CDbl(mRowLT("So_sv_min")) / CInt(txtSo_nhom.Text.Trim)))
                 cmbCa_hoc.SelectedValue = mRowLT("CaID")
             End If
             dtpTu_ngay.Value = mclsMonTC.Tu_ngay
