@@ -10,6 +10,7 @@ Public Class lorlaVia_LuaChonBoMon
             Dim dtDanhSach As DataTable = Connect.SelectTable("SELECT CONVERT(BIT,0) AS Chon, * FROM dmBoMon", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             grcDanhSach.DataSource = dtDanhSach
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
