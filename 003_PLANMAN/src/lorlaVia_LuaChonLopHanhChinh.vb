@@ -27,7 +27,7 @@ Public Class lorlaVia_LuaChonLopHanhChinh
 
             grcDanhSach.DataSource = dt_DanhSachLopChuNhiem
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
