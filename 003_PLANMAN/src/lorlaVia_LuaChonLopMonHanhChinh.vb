@@ -35,7 +35,7 @@ Public Class lorlaVia_LuaChonLopMonHanhChinh
             Me.Tag = table
             Close()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -53,7 +53,7 @@ Public Class lorlaVia_LuaChonLopMonHanhChinh
                 End If
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
