@@ -26,7 +26,7 @@ Public Class lorlaVia_LuaChonLopTinChi
             Dim dv As DataView = grvDanhSach.DataSource
             Dim s As String = ""
             For i As Integer = 0 To dv.Count - 1 Step 1
-                If dv(i)("Chon") Then
+                If Not IsDBNull(dv(i)("Chon")) AndAlso dv(i)("Chon") Then
                     s = s & dv(i)("ID_lop_tc") & ","
                 End If
             Next
