@@ -13,7 +13,7 @@ Public Class lorlaVia_LuaChonPhong
          Dim dtTable As DataTable = Connect.SelectTable("SELECT CONVERT(BIT,0) AS Chon, * FROM dmPhongHoc", False, 5 * 60)
          grcDanhSach.DataSource = dtTable
       Catch ex As Exception
-
+         Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
       End Try
 
    End Sub
@@ -31,7 +31,7 @@ Public Class lorlaVia_LuaChonPhong
          Me.Tag = dtSource
          Me.Close()
       Catch ex As Exception
-
+         Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
       End Try
    End Sub
 
@@ -48,7 +48,7 @@ Public Class lorlaVia_LuaChonPhong
             End If
          Next
       Catch ex As Exception
-
+         Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
       End Try
 
    End Sub
