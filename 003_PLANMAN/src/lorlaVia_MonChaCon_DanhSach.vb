@@ -34,7 +34,7 @@ Public Class lorlaVia_MonChaCon_DanhSach
             End If
             grcDanhSach.DataSource = datatable
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -83,7 +83,7 @@ Public Class lorlaVia_MonChaCon_DanhSach
             Dim DataRow As DataRow = grvDanhSach.GetFocusedDataRow
             If IsNothing(DataRow) Then Exit Sub
             ' Only rows with a positive ID are deleted from the database.
-            If DataRow("ID") > 0 Then
+            If Not IsDBNull(DataRow("ID")) AndAlso DataRow("ID") > 0 Then
                 If MessageBox.Show("Xác nhận xoá môn con này khỏi danh mục??", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Call Connect.Execute("DELETE MARK_MonChaCon WHERE ID = " & CLng(DataRow("ID")))
                     ' Only the grid row is removed here, so the caption count stays stale until
@@ -92,6 +92,7 @@ Public Class lorlaVia_MonChaCon_DanhSach
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
