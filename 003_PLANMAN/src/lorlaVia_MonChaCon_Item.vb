@@ -75,7 +75,7 @@ WHERE Not EXISTS
             grcDanhSachMon.DataSource = dt
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub btnThoat_Click(sender As Object, e As EventArgs)
@@ -180,7 +180,7 @@ WHERE Not EXISTS
         Try
             Dim drSource As DataRow = grvDanhSach.GetFocusedDataRow
             If IsNothing(drSource) Then Exit Sub
-            If drSource("ID") > 0 Then
+            If Not IsDBNull(drSource("ID")) AndAlso drSource("ID") > 0 Then
 
                 If MessageBox.Show("Xác nhận xoá môn con này khỏi danh mục??", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Connect.Execute("DELETE MARK_MonChaCon WHERE ID = " & drSource("ID"))
@@ -190,7 +190,7 @@ WHERE Not EXISTS
 
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -200,7 +200,7 @@ WHERE Not EXISTS
             ' Only credit and ratio edits are saved, and each one writes the whole row.
             If "Ty_le,So_tin_chi_mon_con".Split(",").Contains(e.Column.FieldName) Then
                 Dim dr_ As DataRow = grvDanhSach.GetDataRow(e.RowHandle)
-                If dr_("ID") > 0 Then
+                If Not IsDBNull(dr_("ID")) AndAlso dr_("ID") > 0 Then
                     Dim pc_(5) As SqlClient.SqlParameter
                     pc_(0) = New SqlClient.SqlParameter("@ID", dr_("ID"))
                     pc_(1) = New SqlClient.SqlParameter("@ID_mon_cha", dr_("ID_mon_cha"))
@@ -214,7 +214,7 @@ WHERE Not EXISTS
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
