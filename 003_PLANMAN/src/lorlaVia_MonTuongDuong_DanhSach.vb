@@ -36,7 +36,7 @@ dbo.dmMonHoc td2 ON a.ID_mon_tuong_duong2 = td2.ID_mon", False, CacheConnect.Cac
             End If
             grcDanhSach.DataSource = tableDanhSach
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -68,7 +68,7 @@ dbo.dmMonHoc td2 ON a.ID_mon_tuong_duong2 = td2.ID_mon", False, CacheConnect.Cac
                 LoadDs()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -86,7 +86,7 @@ dbo.dmMonHoc td2 ON a.ID_mon_tuong_duong2 = td2.ID_mon", False, CacheConnect.Cac
                 LoadDs()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
