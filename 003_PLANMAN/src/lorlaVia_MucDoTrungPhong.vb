@@ -32,8 +32,8 @@ Public Class lorlaVia_MucDoTrungPhong
          " WHERE a.Tiet >= 0 AND a.Thu >= 0 AND d.Dot = " & CInt(cmbDot.Text) & " AND d.Nam_hoc = '" & cmbNam_hoc.Text.Trim.Replace("'", "''") & "' AND d.Hoc_ky = " & CInt(cmbHoc_ky.Text) & " AND c.ID_mon = " & mID_mon &
          " AND  ( " &
          " (a.Tu_tuan <= " & mTu_tuan.ToString & " AND " & mDen_tuan & " <= a.Den_tuan) OR " &
-         " (a.Tu_tuan >= " & mTu_tuan.ToString & " And " & mDen_tuan & " <= a.Den_tuan) Or " &
-         " (a.Tu_tuan <= " & mTu_tuan.ToString & " AND " & mDen_tuan & " >= a.Den_tuan) OR " &
+         " (a.Tu_tuan >= " & mTu_tuan.ToString & " And a.Tu_tuan <= " & mDen_tuan & " And " & mDen_tuan & " <= a.Den_tuan) Or " &
+         " (a.Tu_tuan <= " & mTu_tuan.ToString & " AND a.Den_tuan >= " & mTu_tuan.ToString & " AND " & mDen_tuan & " >= a.Den_tuan) OR " &
          " (a.Tu_tuan >= " & mTu_tuan.ToString & " And " & mDen_tuan & " >= a.Den_tuan)  )", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             ' With no sessions the grid keeps whatever it showed before.
             If mDTKeHoach.Rows.Count > 0 Then
@@ -71,10 +71,10 @@ Public Class lorlaVia_MucDoTrungPhong
                             End If
                         Next
                         ' The denominator is the Tong_so_sinhvien of the last mDTTH row, since
-                        ' each pass overwrites mSiso. The ratio rounds to one decimal with halves
-                        ' away from zero, e.g. 12 / 40 gives 0.3. With no mDTTH rows this is 0 /
+                        ' each pass overwrites mSiso. The percentage rounds to one decimal with halves
+                        ' away from zero, e.g. 12 of 40 gives 30. With no mDTTH rows this is 0 /
                         ' 0, which yields NaN instead of throwing.
-                        mRowResult("T_" & mThu) = (Math.Round(mSiso_sub / mSiso, 1, MidpointRounding.AwayFromZero) & " %")
+                        mRowResult("T_" & mThu) = (Math.Round(mSiso_sub * 100 / mSiso, 1, MidpointRounding.AwayFromZero) & " %")
                     Next
                     mDTResult.Rows.Add(mRowResult)
                 Next
