@@ -33,7 +33,7 @@ Public Class lorlaVia_Nganh_TT
         For i = 0 To _dtNganh.Rows.Count - 1
             Dim id_Nganh As Integer = _dtNganh.Rows(i)("ID_nganh")
             ' Only the first matching record's ID is kept.
-            Dim dt As DataTable = ESSConnect.Connect.SelectTable("Select * FROM PLAN_KeHoach_Nganh_ThucTap WHERE ID_nganh=" & id_Nganh & " AND Nam_thu=" & Nam_thu.ToString(), False, ESSConnect.CacheConnect.CacheExpiryTime.Second_05_Min)
+            Dim dt As DataTable = ESSConnect.Connect.SelectTable("Select * FROM PLAN_KeHoach_Nganh_ThucTap WHERE ID_nganh=" & id_Nganh & " AND ID_he=" & ID_he.ToString() & " AND Nam_thu=" & Nam_thu.ToString(), False, ESSConnect.CacheConnect.CacheExpiryTime.Second_05_Min)
             If dt.Rows.Count > 0 Then
                 _dtNganh.Rows(i)("ID") = dt.Rows(0)("ID")
 
