@@ -81,6 +81,7 @@ Public Class lorlaVia_PhamViDangKy_TC
             Dim frm As New lorlaVia_PhamViDangKy_TC_Edit(mID_dk, False, Nothing)
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
+            Load()
         Catch ex As Exception
 
         End Try
@@ -109,7 +110,7 @@ Public Class lorlaVia_PhamViDangKy_TC
                 Load()
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
