@@ -186,7 +186,7 @@ Public Class lorlaVia_PhamViDangKy_TC_Edit
             Me.Tag = True
             Me.Close()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
