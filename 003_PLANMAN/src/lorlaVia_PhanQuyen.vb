@@ -83,6 +83,7 @@ Public Class lorlaVia_PhanQuyen
             Me.Tag = True
         Catch ex As Exception
             Me.Tag = False
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub lorlaVia_SizeChanged(sender As Object, e As EventArgs)
