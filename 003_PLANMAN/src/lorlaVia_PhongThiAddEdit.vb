@@ -162,12 +162,13 @@ Public Class lorlaVia_PhongThiAddEdit
             ' txtGio_thi, and that text is saved as @Gio_thi.
             Dim drs() As DataRow = mdtThoiGian.Select("Tiet = " & nmTu_tiet.Value)
             If drs.Length > 0 Then
-                txtGio_thi.Text = drs(0)("Gio_bat_dau")
+                txtGio_thi.Text = drs(0)("Gio_bat_dau").ToString
             Else
                 ' This text is saved as @Gio_thi when the period has no entry in dmGioThi.
                 txtGio_thi.Text = "Không xác định"
             End If
         Catch ex As Exception
+            txtGio_thi.Text = "Không xác định"
 
         End Try
 
