@@ -36,6 +36,7 @@ Public Class lorlaVia_QuanLyGiaoVienBan
                     " WHERE a.ID_kh = " & mID_kh
             grcDanhSach.DataSource = Connect.SelectTable(sSQl, False, CacheConnect.CacheExpiryTime.FiveMinutes)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -189,6 +190,7 @@ Public Class lorlaVia_QuanLyGiaoVienBan
             txtNoi_dung.Text = grvDanhSach.GetFocusedDataRow()("Noi_dung").ToString
             txtTu_tiet.Value = CDec(grvDanhSach.GetFocusedDataRow()("Tu_tiet").ToString)
             txtDen_tiet.Value = CDec(grvDanhSach.GetFocusedDataRow()("Den_tiet").ToString)
+            dtpNgay.Value = CDate(grvDanhSach.GetFocusedDataRow()("Ngay"))
         Catch ex As Exception
 
         End Try
@@ -197,7 +199,7 @@ Public Class lorlaVia_QuanLyGiaoVienBan
     Private Sub cmbHoc_ky_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbHoc_ky.SelectedIndexChanged, cmbNam_hoc.SelectedIndexChanged
         Try
             mLoadTuanThu = False
-            Load()
+            mID_kh = 0
             Dim nHocKy As Integer = 0
             Dim sNam_hoc As String = ""
             'LOAD COMBO TUẦN THỨ
@@ -218,7 +220,10 @@ Public Class lorlaVia_QuanLyGiaoVienBan
                 mID_kh = mdtTuan_thu.Rows(0)("ID_kh")
                 mdlCommon.FillCombo(cmbTuan_thu, mdtTuan_thu)
                 mLoadTuanThu = True
+            Else
+                mdlCommon.FillCombo(cmbTuan_thu, mdtTuan_thu)
             End If
+            Load()
             'GÁN LẠI VÀO BIẾN MODULE
             getGlobalHocKy = cmbHoc_ky.SelectedValue
             getGlobalNamHoc = cmbNam_hoc.SelectedValue
