@@ -229,6 +229,7 @@ Public Class lorlaVia_QuanLyLopBan
             txtNoi_dung.Text = grvDanhSach.GetFocusedDataRow()("Noi_dung").ToString()
             txtTu_tiet.Value = grvDanhSach.GetFocusedDataRow()("Tu_tiet").ToString
             txtDen_tiet.Value = grvDanhSach.GetFocusedDataRow()("Den_tiet").ToString
+            dtpNgay.Value = CDate(grvDanhSach.GetFocusedDataRow()("Ngay"))
 
         Catch ex As Exception
 
@@ -240,8 +241,6 @@ Public Class lorlaVia_QuanLyLopBan
             ' Suppress the week handler until the week list and plan id are refilled. It is only
             ' set back to True when weeks were found.
             mLoadTuanThu = False
-
-            Load()
 
 
             Dim iHoc_ky As Integer = 0
@@ -267,8 +266,12 @@ Public Class lorlaVia_QuanLyLopBan
                 mID_kh = mdtTuan_thu.Rows(0).Item("ID_kh")
                 FillCombo(cmbTuan_thu, mdtTuan_thu)
                 mLoadTuanThu = True
-
+            Else
+                mID_kh = 0
+                FillCombo(cmbTuan_thu, mdtTuan_thu)
             End If
+
+            Load()
 
             getGlobalHocKy = cmbHoc_ky.SelectedValue
             getGlobalNamHoc = cmbNam_hoc.SelectedValue
