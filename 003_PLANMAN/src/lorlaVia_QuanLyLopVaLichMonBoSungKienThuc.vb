@@ -364,6 +364,8 @@ Public Class lorlaVia_QuanLyLopVaLichMonBoSungKienThuc
                             Return
                         Else
                             Dim hitInfo As GridHitInfo = grvDanhSachSuKien.CalcHitInfo(targetGrid.PointToClient(New Point(e.X, e.Y)))
+                            Dim _hitID As Object = grvDanhSachSuKien.GetRowCellValue(hitInfo.RowHandle, "ID")
+                            If hitInfo.Column Is Nothing OrElse Not IsNumeric(_hitID) OrElse CInt(_hitID) <= 0 Then Return
                             ' A teacher is assigned only when the drop lands on the teacher code
                             ' or name column. The grid row and the database row are both updated,
                             ' keyed by the entry's ID.
