@@ -19,7 +19,7 @@ Public Class lorlaVia_QuanLyNgayBan
             Dim dt As DataTable = Connect.SelectTable("SELECT * FROM PLAN_SuKienKhacTinChi_TC WHERE ID_kh = " & mID_kh, False, CacheConnect.CacheExpiryTime.FiveMinutes)
             grcDanhSach.DataSource = dt
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -117,6 +117,11 @@ Public Class lorlaVia_QuanLyNgayBan
             If frm Is Nothing Then frm = txtNoi_dung
         End If
 
+        If cmbTuan_thu.SelectedIndex = -1 Then
+            SetErrPro(cmbTuan_thu, ErrorProvider1, "Bạn hãy chọn tuần thứ !", ErrorIconAlignment.MiddleLeft)
+            If frm Is Nothing Then frm = cmbTuan_thu
+        End If
+
         If Not frm Is Nothing Then
             Beep()
             Thongbao("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
@@ -155,6 +160,7 @@ Public Class lorlaVia_QuanLyNgayBan
             txtNoi_dung.Text = grvDanhSach.GetFocusedDataRow().Item("Noi_dung").ToString()
             txtTu_tiet.Value = CDec(grvDanhSach.GetFocusedDataRow().Item("Tu_tiet").ToString())
             txtDen_tiet.Value = CDec(grvDanhSach.GetFocusedDataRow().Item("Den_tiet").ToString())
+            dtpNgay.Value = CDate(grvDanhSach.GetFocusedDataRow().Item("Ngay"))
         Catch ex As Exception
 
         End Try
@@ -163,8 +169,6 @@ Public Class lorlaVia_QuanLyNgayBan
     Private Sub cmbHoc_ky_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbHoc_ky.SelectedIndexChanged, cmbNam_hoc.SelectedIndexChanged
         Try
             mLoadTuanThu = False
-
-            Load()
 
             Dim Hoc_ky As Integer = 0
             Dim Nam_hoc = ""
@@ -181,7 +185,12 @@ Public Class lorlaVia_QuanLyNgayBan
                 mID_kh = mdtTuan_thu.Rows(0).Item("ID_kh")
                 FillCombo(cmbTuan_thu, mdtTuan_thu)
                 mLoadTuanThu = True
+            Else
+                mID_kh = 0
+                cmbTuan_thu.DataSource = Nothing
             End If
+
+            Load()
             mdlCommon.getGlobalHocKy = cmbHoc_ky.SelectedValue
             mdlCommon.getGlobalNamHoc = cmbNam_hoc.SelectedValue
         Catch ex As Exception
