@@ -67,7 +67,7 @@ WHERE a.ID_thong_bao = " & CInt(_drow("ID_thong_bao")) & "
 
         Try
             Dim _drow As DataRow = grvDanhSach.GetFocusedDataRow
-            If IsNothing(_drow) Then
+            If IsNothing(_drow) OrElse CInt(_drow("ID_thong_bao")) = -1 Then
                 Exit Sub
             End If
 
@@ -110,14 +110,12 @@ WHERE a.ID_thong_bao = " & CInt(_drow("ID_thong_bao")) & "
         End Try
     End Sub
 
-    Private Async Sub lorlaVia_QuanLyNotification_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub lorlaVia_QuanLyNotification_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         luLoai_thong_bao.DataSource = GetLoaiThongBao()
         luCap_thong_bao.DataSource = GetCapDoThongBao()
 
-        Await Task.Run(Sub()
-                           Load()
-                       End Sub)
+        Load()
 
         mLoad = True
 
@@ -140,8 +138,8 @@ FROM Plan_ThongBao a LEFT JOIN
 ) x ON a.ID_thong_bao = x.ID_thong_bao 
 " & String.Format("WHERE a.ID_cb_tao = '{0}'", Replace(Convert.ToString(gobjUser.UserID), "'", "''"))
 
-            ' When Load runs from the worker thread started in the form's Load, InvokeRequired is
-            ' true and the date filter is skipped, so the first list is never date-filtered.
+            ' Load runs on the UI thread, so InvokeRequired is false here and the date filter
+            ' applies to every list, the first one included.
             If Not Me.dtpTu_ngay.InvokeRequired Then
                 If Me.dtpTu_ngay.Checked Then
                     _query &= String.Format(" AND a.Ngay_gui >= '{0}'", Me.dtpTu_ngay.Value.ToString("yyyy-MM-dd"))
@@ -150,9 +148,9 @@ FROM Plan_ThongBao a LEFT JOIN
 
             If Not Me.dtpDen_ngay.InvokeRequired Then
                 If Me.dtpDen_ngay.Checked Then
-                    ' The bound is midnight at the start of the chosen day, so notices sent later
-                    ' that day fall outside when Ngay_gui carries a time.
-                    _query &= String.Format(" AND a.Ngay_gui <= '{0}'", Me.dtpDen_ngay.Value.ToString("yyyy-MM-dd"))
+                    ' The bound is midnight at the start of the next day, so notices sent at any
+                    ' time on the chosen day are included when Ngay_gui carries a time.
+                    _query &= String.Format(" AND a.Ngay_gui < '{0}'", Me.dtpDen_ngay.Value.Date.AddDays(1).ToString("yyyy-MM-dd"))
                 End If
             End If
 
