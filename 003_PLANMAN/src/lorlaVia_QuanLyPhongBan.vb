@@ -25,7 +25,7 @@ Public Class lorlaVia_QuanLyPhongBan
                                      " WHERE a.ID_kh = " & mID_kh, False, CacheConnect.CacheExpiryTime.FiveMinutes)
             grcDanhSach.DataSource = dt
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -164,6 +164,7 @@ Public Class lorlaVia_QuanLyPhongBan
             txtNoi_dung.Text = grvDanhSach.GetFocusedDataRow.Item("Noi_dung").ToString
             txtTu_tiet.Value = grvDanhSach.GetFocusedDataRow.Item("Tu_tiet").ToString
             txtDen_tiet.Value = grvDanhSach.GetFocusedDataRow.Item("Den_tiet").ToString
+            dtpNgay.Value = CDate(grvDanhSach.GetFocusedDataRow.Item("Ngay"))
         Catch ex As Exception
         End Try
     End Sub
@@ -171,7 +172,7 @@ Public Class lorlaVia_QuanLyPhongBan
     Private Sub cmbHoc_ky_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbHoc_ky.SelectedIndexChanged, cmbNam_hoc.SelectedIndexChanged
         Try
             mLoadTuanThu = False
-            Load()
+            mID_kh = 0
             Dim mHoc_ky As Integer = 0
             Dim mNam_hoc As String = ""
             If cmbHoc_ky.Text <> "" Then mHoc_ky = cmbHoc_ky.SelectedValue
@@ -184,7 +185,10 @@ Public Class lorlaVia_QuanLyPhongBan
                 mID_kh = mdtTuan_thu.Rows(0).Item("ID_kh")
                 FillCombo(cmbTuan_thu, mdtTuan_thu)
                 mLoadTuanThu = True
+            Else
+                FillCombo(cmbTuan_thu, mdtTuan_thu)
             End If
+            Load()
             getGlobalHocKy = cmbHoc_ky.SelectedValue
             getGlobalNamHoc = cmbNam_hoc.SelectedValue
         Catch ex As Exception
