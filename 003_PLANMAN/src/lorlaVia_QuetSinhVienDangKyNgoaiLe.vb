@@ -57,6 +57,7 @@ dmMonHocTuongDuong c ON c.ID_mon1 = a.ID_mon Or c.ID_mon2 = a.ID_mon
 SELECT Convert(bit,0) Chon, *, dsCTDT.Ky_thu Ky_thu_ctdt, CASE WHEN ISNULL(dsCTDT.Ky_thu,0) = 0 THEN N'Môn không có trong CTDT' ELSE dsCTDT.Tinh_chat_mon END Ghi_chu  FROM dsDangKy LEFT JOIN
 dsCTDT ON dsDangKy.ID_mon = dsCTDT.ID_mon AND dsDangKy.ID_lop = dsCTDT.ID_lop AND dsDangKy.ID_dt = dsCTDT.ID_dt
 WHERE ISNULL(dsCTDT.Ky_thu,0) <> dsDangKy.Ky_thu
+AND NOT EXISTS (SELECT 1 FROM dsCTDT x WHERE x.ID_mon = dsDangKy.ID_mon AND x.ID_lop = dsDangKy.ID_lop AND x.ID_dt = dsDangKy.ID_dt AND ISNULL(x.Ky_thu,0) = dsDangKy.Ky_thu)
 ORDER BY Ten_lop, Ma_sv"
             Dim dt As DataTable = Connect.SelectTable(sSQL, False, CType(300, CacheConnect.CacheExpiryTime))
             grcDanhSach.DataSource = dt
