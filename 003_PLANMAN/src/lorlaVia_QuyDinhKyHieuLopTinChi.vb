@@ -39,8 +39,8 @@ Public Class lorlaVia_QuyDinhKyHieuLopTinChi
             dtDanhMuc.Rows.Add(New Object() {"Dau_ngoac_vuong_trai", "[", "Dấu ngoặc vuông trái", 0})
             dtDanhMuc.Rows.Add(New Object() {"Dau_ngoac_vuong_phai", "]", "Dấu ngoặc vuông phải", 0})
             dtDanhMuc.Rows.Add(New Object() {"Dau_gach_cheo_trai", "/", "Dấu chéo trái", 0})
-            ' VB string literals have no escapes, so this text is two backslash characters.
-            dtDanhMuc.Rows.Add(New Object() {"Dau_gach_cheo_phải", "\\", "Dấu chéo phải", 0})
+            ' VB string literals have no escapes, so this text is one backslash character.
+            dtDanhMuc.Rows.Add(New Object() {"Dau_gach_cheo_phải", "\", "Dấu chéo phải", 0})
 
             grcDanhMuc.DataSource = dtDanhMuc
 
@@ -49,6 +49,7 @@ Public Class lorlaVia_QuyDinhKyHieuLopTinChi
             grcDanhSach.DataSource = dtDanhSach
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -69,6 +70,18 @@ Public Class lorlaVia_QuyDinhKyHieuLopTinChi
         Catch ex As Exception
 
         End Try
+    End Sub
+
+    Private Sub DanhLaiSTT()
+        With grvDanhSach
+            Dim rows As New List(Of DataRow)
+            For nRow As Integer = 0 To .DataRowCount - 1
+                rows.Add(.GetDataRow(nRow))
+            Next
+            For nRow As Integer = 0 To rows.Count - 1
+                rows(nRow)("STT") = nRow
+            Next
+        End With
     End Sub
 
     Private downHitInfo As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo = Nothing
@@ -163,7 +176,7 @@ Public Class lorlaVia_QuyDinhKyHieuLopTinChi
                 GenCongThuc()
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -182,6 +195,7 @@ Public Class lorlaVia_QuyDinhKyHieuLopTinChi
 
                 ' The two rows swap positions through STT. A row at handle 2 gets STT 1, and the
                 ' row above gets STT 2.
+                DanhLaiSTT()
                 rowCurrent("STT") = (nCurRow - 1)
                 rowMustChanger("STT") = nCurRow
 
@@ -207,6 +221,7 @@ Public Class lorlaVia_QuyDinhKyHieuLopTinChi
                 Dim rowCurrent As DataRow = .GetDataRow(nCurRow)
                 Dim rowMustChanger As DataRow = .GetDataRow(nCurRow + 1)
 
+                DanhLaiSTT()
                 rowCurrent("STT") = (nCurRow + 1)
                 rowMustChanger("STT") = nCurRow
 
@@ -232,7 +247,7 @@ Public Class lorlaVia_QuyDinhKyHieuLopTinChi
             End With
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
