@@ -64,7 +64,7 @@ Public Class lorlaVia_QuyDinhTenLopTinChi
             dt.TableName = "DmThanhPhanChon"
             grcDanhSach.DataSource = dt
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -178,7 +178,7 @@ Public Class lorlaVia_QuyDinhTenLopTinChi
             Load()
             GenCongThuc()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -242,7 +242,7 @@ Public Class lorlaVia_QuyDinhTenLopTinChi
                 MessageBox.Show("Thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End With
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
