@@ -75,7 +75,7 @@ Partial Class lorlaVia_RetoreDuLieuSinhVienDangKy
         'GridColumn2
         '
         Me.GridColumn2.Caption = "Thời gian"
-        Me.GridColumn2.DisplayFormat.FormatString = "dd/MM/yyyy hh:mm:ss"
+        Me.GridColumn2.DisplayFormat.FormatString = "dd/MM/yyyy HH:mm:ss"
         Me.GridColumn2.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.GridColumn2.FieldName = "Thoi_gian_backup"
         Me.GridColumn2.Name = "GridColumn2"
