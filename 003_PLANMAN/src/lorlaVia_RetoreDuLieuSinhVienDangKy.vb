@@ -44,7 +44,7 @@ Public Class lorlaVia_RetoreDuLieuSinhVienDangKy
 
             grcDanhSach.DataSource = dt
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -128,16 +128,17 @@ Public Class lorlaVia_RetoreDuLieuSinhVienDangKy
     ''' </summary>
     Private Sub RetoreDangKy(ByVal Ky_dang_ky As Integer, ByVal Ten_bang_backup As String)
         Try
-            Connect.Execute(" DELETE STU_DanhSachLopTinChi  " &
+            Connect.Execute(" BEGIN TRY BEGIN TRAN; " &
+                            " DELETE STU_DanhSachLopTinChi  " &
                             " FROM  STU_DanhSachLopTinChi a JOIN " &
                             " PLAN_LopTinChi_TC b ON b.ID_lop_tc = a.ID_lop_tc JOIN  " &
                             "  Plan_MonTinChi_TC c ON c.ID_mon_tc = b.ID_mon_tc  " &
-                            " WHERE c.Ky_dang_ky = " & Ky_dang_ky)
-
-            Connect.Execute(" SET IDENTITY_INSERT STU_DanhSachLopTinChi ON " &
-                            " INSERT INTO STU_DanhSachLopTinChi([ID],[ID_lop_tc],[ID_sv],[So_tin_chi_LT],[So_tin_chi_TH],[Hoc_lai],[Duyet],[Huy_dang_ky],[Ly_do],[Rut_bot_hoc_phan],[Chuyen_nganh2],[Ngoai_ngan_sach],[Cu_tuyen],[Dia_chi],[Id_lop],[Hoc_phi_theo_hoc_phan],[Hoc_phi_theo_hoc_phan_Thu_Them],[Tinh_chat],[Don_gia],[Cai_thien],[Mien_giam_hp],[CLC],[Ngay_dang_ky],[Ky_phu],[Lop_chat_luong_cao],[Ghi_chu_insert],[is_MienHoc],[Chot_hp],[Thong_tin_lich_hoc])  " &
-                            " SELECT [ID],[ID_lop_tc],[ID_sv],[So_tin_chi_LT],[So_tin_chi_TH],[Hoc_lai],[Duyet],[Huy_dang_ky],[Ly_do],[Rut_bot_hoc_phan],[Chuyen_nganh2],[Ngoai_ngan_sach],[Cu_tuyen],[Dia_chi],[Id_lop],[Hoc_phi_theo_hoc_phan],[Hoc_phi_theo_hoc_phan_Thu_Them],[Tinh_chat],[Don_gia],[Cai_thien],[Mien_giam_hp],[CLC],[Ngay_dang_ky],[Ky_phu],[Lop_chat_luong_cao],[Ghi_chu_insert],[is_MienHoc],[Chot_hp],[Thong_tin_lich_hoc] FROM [" & Ten_bang_backup.Replace("]", "]]") & "]" &
-                            " SET IDENTITY_INSERT STU_DanhSachLopTinChi OFF")
+                            " WHERE c.Ky_dang_ky = " & Ky_dang_ky & "; " &
+                            " SET IDENTITY_INSERT STU_DanhSachLopTinChi ON; " &
+                            " EXEC(N' INSERT INTO STU_DanhSachLopTinChi([ID],[ID_lop_tc],[ID_sv],[So_tin_chi_LT],[So_tin_chi_TH],[Hoc_lai],[Duyet],[Huy_dang_ky],[Ly_do],[Rut_bot_hoc_phan],[Chuyen_nganh2],[Ngoai_ngan_sach],[Cu_tuyen],[Dia_chi],[Id_lop],[Hoc_phi_theo_hoc_phan],[Hoc_phi_theo_hoc_phan_Thu_Them],[Tinh_chat],[Don_gia],[Cai_thien],[Mien_giam_hp],[CLC],[Ngay_dang_ky],[Ky_phu],[Lop_chat_luong_cao],[Ghi_chu_insert],[is_MienHoc],[Chot_hp],[Thong_tin_lich_hoc])  " &
+                            " SELECT [ID],[ID_lop_tc],[ID_sv],[So_tin_chi_LT],[So_tin_chi_TH],[Hoc_lai],[Duyet],[Huy_dang_ky],[Ly_do],[Rut_bot_hoc_phan],[Chuyen_nganh2],[Ngoai_ngan_sach],[Cu_tuyen],[Dia_chi],[Id_lop],[Hoc_phi_theo_hoc_phan],[Hoc_phi_theo_hoc_phan_Thu_Them],[Tinh_chat],[Don_gia],[Cai_thien],[Mien_giam_hp],[CLC],[Ngay_dang_ky],[Ky_phu],[Lop_chat_luong_cao],[Ghi_chu_insert],[is_MienHoc],[Chot_hp],[Thong_tin_lich_hoc] FROM [" & Ten_bang_backup.Replace("]", "]]").Replace("'", "''") & "]'); " &
+                            " SET IDENTITY_INSERT STU_DanhSachLopTinChi OFF; COMMIT TRAN; END TRY " &
+                            " BEGIN CATCH IF @@TRANCOUNT > 0 ROLLBACK TRAN; SET IDENTITY_INSERT STU_DanhSachLopTinChi OFF; THROW; END CATCH")
         Catch ex As Exception
             Throw
         End Try
@@ -149,16 +150,17 @@ Public Class lorlaVia_RetoreDuLieuSinhVienDangKy
     ''' </summary>
     Private Sub RetoreTKB(ByVal Ky_dang_ky As Integer, ByVal Ten_bang_backup As String)
         Try
-            Connect.Execute(" DELETE PLAN_SukiensTinChi_TC " &
+            Connect.Execute(" BEGIN TRY BEGIN TRAN; " &
+                            " DELETE PLAN_SukiensTinChi_TC " &
                             " FROM  PLAN_SukiensTinChi_TC a JOIN " &
                             " PLAN_LopTinChi_TC b ON b.ID_lop_tc = a.ID_lop_tc JOIN " &
                             " Plan_MonTinChi_TC c ON c.ID_mon_tc = b.ID_mon_tc  " &
-                            " WHERE c.Ky_dang_ky = " & Ky_dang_ky)
-
-            Connect.Execute(" SET IDENTITY_INSERT PLAN_SukiensTinChi_TC ON " &
-                            " INSERT INTO PLAN_SukiensTinChi_TC([ID],[ID_lop_tc],[ID_phong],[ID_cb],[Thu],[Tiet],[So_tiet],[Loai_tiet],[Da_xep_lich],[Ghi_chu],[Tu_ngay],[Den_ngay],[Tu_tuan],[Den_tuan],[Ca_hoc],[Tu_ngay_dk],[Den_ngay_dk],[PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai_ID],[ID_cb_2],[ID_phuong_phap_day1],[So_tiet_pp1],[ID_phuong_phap_day2],[So_tiet_pp2],[ID_hinh_thuc_giang],[ID_ngon_ngu_giang],[Locked],[So_tiet_da_giang]) " &
-                            " SELECT [ID],[ID_lop_tc],[ID_phong],[ID_cb],[Thu],[Tiet],[So_tiet],[Loai_tiet],[Da_xep_lich],[Ghi_chu],[Tu_ngay],[Den_ngay],[Tu_tuan],[Den_tuan],[Ca_hoc],[Tu_ngay_dk],[Den_ngay_dk],[PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai_ID],[ID_cb_2],[ID_phuong_phap_day1],[So_tiet_pp1],[ID_phuong_phap_day2],[So_tiet_pp2],[ID_hinh_thuc_giang],[ID_ngon_ngu_giang],[Locked],[So_tiet_da_giang] FROM [" & Ten_bang_backup.Replace("]", "]]") & "]" &
-                            " SET IDENTITY_INSERT PLAN_SukiensTinChi_TC OFF")
+                            " WHERE c.Ky_dang_ky = " & Ky_dang_ky & "; " &
+                            " SET IDENTITY_INSERT PLAN_SukiensTinChi_TC ON; " &
+                            " EXEC(N' INSERT INTO PLAN_SukiensTinChi_TC([ID],[ID_lop_tc],[ID_phong],[ID_cb],[Thu],[Tiet],[So_tiet],[Loai_tiet],[Da_xep_lich],[Ghi_chu],[Tu_ngay],[Den_ngay],[Tu_tuan],[Den_tuan],[Ca_hoc],[Tu_ngay_dk],[Den_ngay_dk],[PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai_ID],[ID_cb_2],[ID_phuong_phap_day1],[So_tiet_pp1],[ID_phuong_phap_day2],[So_tiet_pp2],[ID_hinh_thuc_giang],[ID_ngon_ngu_giang],[Locked],[So_tiet_da_giang]) " &
+                            " SELECT [ID],[ID_lop_tc],[ID_phong],[ID_cb],[Thu],[Tiet],[So_tiet],[Loai_tiet],[Da_xep_lich],[Ghi_chu],[Tu_ngay],[Den_ngay],[Tu_tuan],[Den_tuan],[Ca_hoc],[Tu_ngay_dk],[Den_ngay_dk],[PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai_ID],[ID_cb_2],[ID_phuong_phap_day1],[So_tiet_pp1],[ID_phuong_phap_day2],[So_tiet_pp2],[ID_hinh_thuc_giang],[ID_ngon_ngu_giang],[Locked],[So_tiet_da_giang] FROM [" & Ten_bang_backup.Replace("]", "]]").Replace("'", "''") & "]'); " &
+                            " SET IDENTITY_INSERT PLAN_SukiensTinChi_TC OFF; COMMIT TRAN; END TRY " &
+                            " BEGIN CATCH IF @@TRANCOUNT > 0 ROLLBACK TRAN; SET IDENTITY_INSERT PLAN_SukiensTinChi_TC OFF; THROW; END CATCH")
         Catch ex As Exception
             Throw
         End Try
