@@ -150,8 +150,8 @@ Partial Public Class lorlaVia_SaoChepLopTinChiOption
             Dim objdata As New ESS.Bussines.MonTinChi_DataAccess
             Dim objSuKien As New SuKien_TinChi_OISP
 
-            ' These are declared outside the loop, so a course with no scope row keeps the
-            ' previous course's values.
+            ' These are declared outside the loop and reset to 0 for a course with no scope
+            ' row.
             Dim ID_he As Integer = 0
             Dim ID_khoa As Integer = 0
             Dim Khoa_hoc As Integer = 0
@@ -171,8 +171,16 @@ Partial Public Class lorlaVia_SaoChepLopTinChiOption
                     ID_he = dtPham_vi.Rows(0)("ID_he")
                     ID_khoa = dtPham_vi.Rows(0)("ID_khoa")
                     Khoa_hoc = dtPham_vi.Rows(0)("Khoa_hoc")
+                    ID_nganh = IIf(IsDBNull(dtPham_vi.Rows(0)("ID_nganh")), 0, dtPham_vi.Rows(0)("ID_nganh"))
                     ID_chuyen_nganh = dtPham_vi.Rows(0)("ID_chuyen_nganh")
                     ID_co_so = dtPham_vi.Rows(0)("ID_co_so_dao_tao")
+                Else
+                    ID_he = 0
+                    ID_khoa = 0
+                    Khoa_hoc = 0
+                    ID_nganh = 0
+                    ID_chuyen_nganh = 0
+                    ID_co_so = 0
                 End If
 
 
@@ -241,7 +249,7 @@ Partial Public Class lorlaVia_SaoChepLopTinChiOption
                         ' A live section with the same course, number and name is reused instead
                         ' of inserted. This also catches sections created earlier in this same
                         ' save.
-                        Dim _rTo = dtLopTcExit.Select("ID_mon_tc = " & _addLop.ID_mon_tc & " AND STT_lop = " & _addLop.STT_lop & " AND Ten_lop_hp = '" & _addLop.Ten_lop_hp & "'")
+                        Dim _rTo = dtLopTcExit.Select("ID_mon_tc = " & _addLop.ID_mon_tc & " AND STT_lop = " & _addLop.STT_lop & " AND Ten_lop_hp = '" & _addLop.Ten_lop_hp.Replace("'", "''") & "'")
                         If _rTo.Length > 0 Then
                             _addLop.ID_lop_tc = _rTo(0)("ID_lop_tc")
                         Else
