@@ -122,6 +122,7 @@ Partial Public Class lorlaVia_SaoChepLopTinChiOption
                 grcTuDanhSach.DataSource = SetIndexSk(KHT)
             End If
         Catch ex As Exception
+            Thongbao(ex.ToString, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -175,7 +176,7 @@ Partial Public Class lorlaVia_SaoChepLopTinChiOption
 
     Private Sub luDen_ky_dang_ky_EditValueChanged(sender As Object, e As EventArgs) Handles luDen_ky_dang_ky.EditValueChanged
         Try
-            If IsNumeric(luDen_hoc_ky.EditValue) Then
+            If IsNumeric(luDen_ky_dang_ky.EditValue) Then
                 ' So_hoc_trinh is renamed to So_tin_chi because GenLopTinChi reads the source
                 ' column names from the selected row.
                 Dim Mh As DataTable = Connect.SelectTable("SELECT ID_mon, Ky_hieu, Ten_mon, So_hoc_trinh AS So_tin_chi, Ly_thuyet, Thuc_hanh, Bai_tap FROM dbo.dmMonHoc", False, CacheConnect.CacheExpiryTime.FiveMinutes)
@@ -201,6 +202,7 @@ Partial Public Class lorlaVia_SaoChepLopTinChiOption
                 luDen_den_tuan.DataSource = dtKHT.DefaultView.ToTable
             End If
         Catch ex As Exception
+            Thongbao(ex.ToString, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -237,8 +239,8 @@ Partial Public Class lorlaVia_SaoChepLopTinChiOption
                             Dr("Ten_mon") = KtraDR("Ten_mon")
                             ' An empty lecture or practice count is stored as 0, so Tong_tiet
                             ' below stays numeric.
-                            Dr("Ly_thuyet") = IIf(String.IsNullOrEmpty(KtraDR("Ly_thuyet")), 0, KtraDR("Ly_thuyet"))
-                            Dr("Thuc_hanh") = IIf(String.IsNullOrEmpty(KtraDR("Thuc_hanh")), 0, KtraDR("Thuc_hanh"))
+                            Dr("Ly_thuyet") = IIf(String.IsNullOrEmpty(KtraDR("Ly_thuyet").ToString), 0, KtraDR("Ly_thuyet"))
+                            Dr("Thuc_hanh") = IIf(String.IsNullOrEmpty(KtraDR("Thuc_hanh").ToString), 0, KtraDR("Thuc_hanh"))
                             Dr("Tong_tiet") = Dr("Ly_thuyet") + Dr("Thuc_hanh")
                             Dr("So_tin_chi") = KtraDR("So_tin_chi")
                             ' Week and date fields are cleared to 0 and DateTime.MinValue, so a
