@@ -120,7 +120,7 @@ Public Class lorlaVia_TachDe
 
             ' The default value is the first ticked row's Group. A blank, cancelled or non-numeric
             ' entry fails the Integer conversion and is caught, so no row changes.
-            Dim mGroup As Integer = InputBox("Nhập mã đề cho " & tbl.Rows.Count & " đã chọn", "Nhập kiểu số", tbl.Rows(0)("Group"))
+            Dim mGroup As Integer = InputBox("Nhập mã đề cho " & tbl.Rows.Count & " đã chọn", "Nhập kiểu số", tbl.Rows(0)("Group").ToString)
 
             Dim dataView As DataView = grvDanhSach.DataSource
 
@@ -195,7 +195,7 @@ Public Class lorlaVia_TachDe
                 grvDanhSachMon_FocusedRowChanged(Nothing, Nothing)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -218,10 +218,9 @@ Public Class lorlaVia_TachDe
             If MessageBox.Show("Xác nhận xóa mã đề cho môn này?", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Dim sArrParaMon(0) As SqlClient.SqlParameter
                 sArrParaMon(0) = New SqlClient.SqlParameter("@ID_dot_thi_mon", row("ID_dot_thi_mon"))
-                ' Deletes the version row first, then the planning and room rows that share its
-                ' session, subject, component and Group, so no rows are left keyed to a version
-                ' that no longer exists.
-                Connect.Execute("DELETE TCT_DotThi_Mon WHERE ID_dot_thi_mon = @ID_dot_thi_mon", sArrParaMon)
+                ' Deletes the planning and room rows that share this version's session, subject,
+                ' component and Group first, then the version row itself, so no rows are left
+                ' keyed to a version that no longer exists.
 
                 Dim sArrParaDuKien(3) As SqlClient.SqlParameter
                 sArrParaDuKien(0) = New SqlClient.SqlParameter("@ID_dot_thi", row("ID_dot_thi"))
@@ -238,10 +237,12 @@ Public Class lorlaVia_TachDe
                 sArrParaPhong(3) = New SqlClient.SqlParameter("@Group", row("Group"))
                 Connect.Execute("DELETE TCT_DotThi_Phong WHERE ID_dot_thi = @ID_dot_thi AND ID_mons = @ID_mons AND ID_thanh_phan_thi = @ID_thanh_phan_thi AND [Group] = @Group", sArrParaPhong)
 
+                Connect.Execute("DELETE TCT_DotThi_Mon WHERE ID_dot_thi_mon = @ID_dot_thi_mon", sArrParaMon)
+
                 grvDanhSachMon_FocusedRowChanged(Nothing, Nothing)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
