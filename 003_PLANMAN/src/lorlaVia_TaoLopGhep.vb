@@ -52,7 +52,7 @@ Public Class lorlaVia_TaoLopGhep
             Me.Tag = txtTen_lop_ghep.Text
             Me.Close()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
