@@ -74,6 +74,7 @@ Public Class lorlaVia_TaoLopTinChi_ThongKe
             Me.grvDanhSachLop.ViewCaption = "DANH SÁCH CÁC LỚP CÓ SINH VIÊN HỌC THEO HỌC PHẦN THỐNG KÊ" & _
             "             " & "TỔNG SỐ LỚP: " & dt.Rows.Count
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -88,6 +89,7 @@ Public Class lorlaVia_TaoLopTinChi_ThongKe
             Dim dt As DataTable = objDanhMuc.LoadDanhMuc(sSQL)
             Me.grdDanhSach_Tuan.DataSource = dt.DefaultView
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -139,6 +141,7 @@ Public Class lorlaVia_TaoLopTinChi_ThongKe
             Thongbao("Cập nhật bổ sung thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             grdDanhSach_Tuan_DataSourceChanged(sender, e)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -158,6 +161,7 @@ Public Class lorlaVia_TaoLopTinChi_ThongKe
 
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -196,6 +200,7 @@ Public Class lorlaVia_TaoLopTinChi_ThongKe
             Thongbao("Xóa thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             grdDanhSach_Tuan_DataSourceChanged(sender, e)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -219,7 +224,7 @@ Public Class lorlaVia_TaoLopTinChi_ThongKe
                     sSQL = "UPDATE PLAN_KehoachMon SET Ly_thuyet=" & dvw(Me.grdDanhSach_Tuan.CurrentRow.Index)("Ly_thuyet") & ",So_hoc_trinh=" & dvw(Me.grdDanhSach_Tuan.CurrentRow.Index)("So_hoc_trinh") & " WHERE ID_kh_mon= " & dt_KH_Mon.Rows(0)("ID_kh_mon")
                     objDanhMuc.Execute(sSQL)
 
-                    sSQL = "DELETE PLAN_KehoachMonChiTiet WHERE ID_kh_tuan<" & dTu_tuan & " AND ID_kh_tuan>" & dDen_tuan & " AND ID_kh_mon=" & dt_KH_Mon.Rows(0)("ID_kh_mon")
+                    sSQL = "DELETE PLAN_KehoachMonChiTiet WHERE (ID_kh_tuan<" & dTu_tuan & " OR ID_kh_tuan>" & dDen_tuan & ") AND ID_kh_mon=" & dt_KH_Mon.Rows(0)("ID_kh_mon")
                     objDanhMuc.Execute(sSQL)
                     For j As Integer = dTu_tuan To dDen_tuan
                         sSQL = "SELECT ID_kh_mon_ct FROM PLAN_KehoachMonChiTiet WHERE ID_kh_tuan=" & j & " AND ID_kh_mon=" & dt_KH_Mon.Rows(0)("ID_kh_mon")
@@ -239,7 +244,7 @@ Public Class lorlaVia_TaoLopTinChi_ThongKe
                             " VALUES (" & mHoc_ky & ",'" & mNam_hoc & "'," & dt(i)("ID_lop") & "," & mID_mon & "," & dvw(Me.grdDanhSach_Tuan.CurrentRow.Index)("Ly_thuyet") & "," & dvw(Me.grdDanhSach_Tuan.CurrentRow.Index)("So_hoc_trinh") & ",0,0,1)"
                     objDanhMuc.Execute(sSQL)
                     'INSERT KẾ HOẠCH MÔN HỌC CHI TIẾT 
-                    sSQL = "SELECT Max(ID_kh_mon) ID_kh_mon FROM PLAN_KehoachMon"
+                    sSQL = "SELECT Max(ID_kh_mon) ID_kh_mon FROM PLAN_KehoachMon WHERE ID_mon=" & mID_mon & " AND ID_LOP=" & dt(i)("ID_lop") & " AND Hoc_ky=" & mHoc_ky & " AND Nam_hoc='" & mNam_hoc & "'"
                     dt_KH_mon = objDanhMuc.LoadDanhMuc(sSQL)
 
                     For j As Integer = dTu_tuan To dDen_tuan
@@ -251,6 +256,7 @@ Public Class lorlaVia_TaoLopTinChi_ThongKe
             Next
             Thongbao("Đã tạo kế hoạch chi tiết học phần thành công, bạn vào chức năng kế hoạch chi tiết để xem số tiết/ tuần theo lớp sinh hoạt !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
