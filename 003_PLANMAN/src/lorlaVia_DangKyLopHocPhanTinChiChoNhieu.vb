@@ -293,14 +293,13 @@ Public Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
         End Try
     End Function
     ''' <summary>
-    ''' Returns the first grade row's TBCMH rounded by CInt, which rounds halves to even: 6.5 gives
-    ''' 6 and 7.5 gives 8. Returns -1 when the subject has no grade row.
+    ''' Returns the first grade row's TBCMH unrounded. Returns -1 when the subject has no grade row.
     ''' </summary>
-    Private Function DiemMonRangBuoc(ByVal ID_mon_rb As Integer, ByVal dtDiem As DataTable) As Integer
+    Private Function DiemMonRangBuoc(ByVal ID_mon_rb As Integer, ByVal dtDiem As DataTable) As Double
         Try
             For i = 0 To dtDiem.Rows.Count - 1
                 If dtDiem.Rows(i).Item("ID_mon") = ID_mon_rb Then
-                    Return CInt(dtDiem.Rows(i).Item("TBCMH"))
+                    Return CDbl(dtDiem.Rows(i).Item("TBCMH"))
                 End If
             Next
             Return -1
@@ -482,7 +481,7 @@ Public Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
         End Try
     End Sub
     ''' <summary>
-    ''' Counts subjects and credits for the labels from rows in table order, skipping a row whose
+    ''' Counts subjects and credits for the labels from rows in Ky_hieu order, skipping a row whose
     ''' Ky_hieu repeats the one just counted. Rows with empty Ky_hieu are ignored. A subject with
     ''' empty So_tin_chi still counts as one subject with no credits.
     ''' </summary>
@@ -492,6 +491,7 @@ Public Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
             Dim So_mon As Integer = 0
             Dim Ky_hieu As String = ""
             dt.DefaultView.Sort = "Ky_hieu"
+            dt = dt.DefaultView.ToTable()
             If Not dt Is Nothing Then
                 For i = 0 To dt.Rows.Count - 1
                     If Not String.IsNullOrEmpty(dt.Rows(i)("Ky_hieu").ToString) Then
@@ -728,6 +728,8 @@ Public Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
                                                     If DialogResult.No = MessageBox.Show(Ho_ten & " không thể học lớp " & Ten_lop_tc & " vì trùng lịch. Bạn có muốn tiếp tục đăng ký cho các sinh viên còn lại ?", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Information) Then
                                                         ' Answering No ends the whole batch; the Finally
                                                         ' block still closes the wait form.
+                                                        Thongbao("Có dữ liệu đăng ký thất bại, nhấn Ok để kết xuất dữ liệu", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                                                        ExportToExcel(dt, Nothing, PaperKind.A3, True)
                                                         Exit Sub
                                                     End If
                                                 End If
@@ -1372,12 +1374,14 @@ Public Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
 
     Private Sub chkChonAllLop_CheckedChanged(sender As Object, e As EventArgs) Handles chkChonAllLop.CheckedChanged
         Dim dv As DataView = grvHocPhan.DataSource
+        If dv Is Nothing Then Return
         For i As Integer = 0 To dv.Count - 1
             dv(i).Item("Chon") = chkChonAllLop.Checked
         Next
     End Sub
     Private Sub chkChonAllLopDaDangKy_CheckedChanged(sender As Object, e As EventArgs) Handles chkChonAllLopDaDangKy.CheckedChanged
         Dim dv As DataView = grvHocPhanDangKy.DataSource
+        If dv Is Nothing Then Return
         For i As Integer = 0 To dv.Count - 1
             dv(i).Item("Chon") = chkChonAllLopDaDangKy.Checked
         Next
@@ -1444,9 +1448,9 @@ Public Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
                 If Ky_dang_ky > 0 Then
                     If grvDanhSach.GetFocusedDataRow Is Nothing Then Exit Sub
                     If dvSV.Count = 0 Then Exit Sub
-                    Dim ID_sv As String = dvSV(grvDanhSach.FocusedRowHandle)("ID_sv")
-                    Dim ID_dt As Integer = dvSV(grvDanhSach.FocusedRowHandle)("ID_dt")
-                    Dim ID_lop As Integer = dvSV(grvDanhSach.FocusedRowHandle)("ID_lop")
+                    Dim ID_sv As String = grvDanhSach.GetFocusedDataRow()("ID_sv")
+                    Dim ID_dt As Integer = grvDanhSach.GetFocusedDataRow()("ID_dt")
+                    Dim ID_lop As Integer = grvDanhSach.GetFocusedDataRow()("ID_lop")
 
                     LoadDangKy(ID_sv, ID_dt, ID_lop)
                 End If
