@@ -294,6 +294,7 @@ Public Class lorlaVia_DuyetDangKyTinChi
         '---------------------------------------
         Dim frm As New lorlaVia_DuyetDangKyTinChiChoLop
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 
