@@ -13,6 +13,7 @@ Public Class lorlaVia_KeHoachThiChiTiet_TongQuat
     End Sub
 
     Private Sub cmdkeHoachThi_View_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdkeHoachThi_View.Click
+        If Not IsNumeric(Me.cmbHoc_ky.Text) Then Exit Sub
         Dim f As New lorlaVia_KeHoachThi_LapKeHoachChiTiet_HPTinChi()
         ' A semester must be selected first, because CInt throws on empty text.
         f.ShowDialog(CInt(Me.cmbHoc_ky.Text), Me.cmbNam_hoc.Text)
