@@ -37,7 +37,7 @@ Public Class lorlaVia_KeHoachThi_LapKeHoachChiTiet_HPTinChi
             FillCombo(cmbID_mon, _mdanhmuc.LoadDanhMuc(_sql))
             Loader = True
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub cmdThoat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -90,6 +90,8 @@ Public Class lorlaVia_KeHoachThi_LapKeHoachChiTiet_HPTinChi
             Next
             grcDanhSachLop.DataSource = _dt.DefaultView
         Catch ex As Exception
+            grcDanhSachLop.DataSource = Nothing
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -160,6 +162,7 @@ Public Class lorlaVia_KeHoachThi_LapKeHoachChiTiet_HPTinChi
                 End If
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
@@ -171,7 +174,11 @@ Public Class lorlaVia_KeHoachThi_LapKeHoachChiTiet_HPTinChi
             Dim _sohocphan As Integer = 0
             For i As Integer = 0 To _dt.Count - 1
                 _dt(i)("Chon") = optAll.Checked
+                If optAll.Checked Then
+                    _sohocphan = _sohocphan + _dt(i)("So_sv")
+                End If
             Next
+            txtSo_sv.Text = _sohocphan
         Catch ex As Exception
 
         End Try
