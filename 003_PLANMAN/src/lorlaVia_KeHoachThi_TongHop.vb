@@ -19,6 +19,7 @@ Public Class lorlaVia_KeHoachThi_TongHop
 
         ' Opens modally, so this screen stays blocked until the detailed plan is closed.
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
 
