@@ -14,10 +14,15 @@ Public Class lorlaVia_LopHocPhan_SoCapTiet
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ' MaxLength 2 caps input at two characters before conversion.
+        Dim soCapTiet As Integer
+        If Not Integer.TryParse(txtSo_cap_tiet.Text, soCapTiet) Then
+            Thongbao("Số ca học phải là số nguyên !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Return
+        End If
         ' Tag is set only here; closing from the title bar leaves it unset.
         Me.Tag = 1
-        ' MaxLength 2 caps input at two characters before implicit conversion.
-        mSo_cap_tiet = txtSo_cap_tiet.Text
+        mSo_cap_tiet = soCapTiet
         Me.Close()
     End Sub
 End Class
