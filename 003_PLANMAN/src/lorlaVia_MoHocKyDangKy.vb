@@ -36,6 +36,7 @@ Public Class lorlaVia_MoHocKyDangKy
                 cmbNam_hoc.SelectedItem = Today.Year.ToString & "-" & (Today.Year + 1).ToString
             End If
             Loader = True
+            cmbKy_dang_ky_SelectedIndexChanged(cmbKy_dang_ky, EventArgs.Empty)
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -117,8 +118,8 @@ Public Class lorlaVia_MoHocKyDangKy
     End Sub
 
     Private Sub cmbKy_dang_ky_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbKy_dang_ky.SelectedIndexChanged
-        ' Loader turns True only at the end of Load, so rounds selected while the form is loading
-        ' never look up the Ky_phu flag.
+        ' Loader turns True only at the end of Load, so a round selected while the form is loading
+        ' has its Ky_phu flag looked up once Load finishes.
         If Loader = True Then
             If cmbKy_dang_ky.SelectedValue > 0 Then
                 Dim Bus As New DanhMuc_Bussines
