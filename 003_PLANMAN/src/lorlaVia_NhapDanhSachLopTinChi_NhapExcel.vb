@@ -57,9 +57,9 @@ Public Class lorlaVia_NhapDanhSachLopTinChi_NhapExcel
                     ' is still being filled. Setting SelectedIndex to 0 afterwards loads the first
                     ' sheet.
                     Loader = False
+                    Dim oConn As New ADODB.Connection
                     Try
                         cmbChonFile.Items.Clear()
-                        Dim oConn As New ADODB.Connection
                         Dim oRS As New ADODB.Recordset
                         'Open connection
                         oConn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + xlsFileName + ";Extended Properties=""Excel 8.0;HDR=YES;""")
@@ -83,7 +83,10 @@ Public Class lorlaVia_NhapDanhSachLopTinChi_NhapExcel
                             cmbChonFile.SelectedIndex = 0
                         End If
                     Catch ex As Exception
+                        Loader = True
                         Call mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    Finally
+                        If oConn.State <> 0 Then oConn.Close()
                     End Try
             End Select
             Me.Cursor = Cursors.Default
@@ -96,8 +99,7 @@ Public Class lorlaVia_NhapDanhSachLopTinChi_NhapExcel
         Me.Cursor = Cursors.WaitCursor
         If xlsFileName.Trim <> "" Then
             Try
-                ' Blocks re-entry until the sheet is bound. If loading throws, Loader stays False
-                ' and later sheet choices are ignored.
+                ' Blocks re-entry until the sheet is bound.
                 Loader = False
                 grdViewDanhSach.DataSource = Nothing
                 cmbCot_ma.Items.Clear()
@@ -126,6 +128,8 @@ Public Class lorlaVia_NhapDanhSachLopTinChi_NhapExcel
                 Loader = True
 
             Catch
+                Loader = True
+                Call mdlMsg.Thongbao("Không đọc được dữ liệu của sheet", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End Try
         End If
         Me.Cursor = Cursors.Default
@@ -157,6 +161,7 @@ Public Class lorlaVia_NhapDanhSachLopTinChi_NhapExcel
     End Sub
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
+        If Not Check_valid() Then Exit Sub
         Try
             Dim strIDsv As String = ""
             Dim strMasv As String = ""
