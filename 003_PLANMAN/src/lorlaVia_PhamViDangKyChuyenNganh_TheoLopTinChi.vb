@@ -28,13 +28,16 @@ Public Class lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi
 
     ''' <summary>
     ''' This keeps only digits and commas so the value can go inside an SQL IN (...) list. For
-    ''' example, "12, 7;x" becomes "12,7", and Nothing or DBNull becomes "".
+    ''' example, "12, 7;x" becomes "12,7". Leading and trailing commas are dropped, and Nothing,
+    ''' DBNull or an empty list becomes "NULL", which matches no row.
     ''' </summary>
     Private Function DanhSachSo(ByVal value As Object) As String
         Dim s As String = ""
         For Each c As Char In Convert.ToString(value)
             If (c >= "0"c AndAlso c <= "9"c) OrElse c = ","c Then s &= c
         Next
+        s = s.Trim(","c)
+        If s = "" Then Return "NULL"
         Return s
     End Function
 
@@ -106,6 +109,7 @@ Public Class lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi
                 grcHocPhanChon.DataSource = dvHocPhanChon
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -175,7 +179,7 @@ Public Class lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi
                     ' This appends the selected node's ID_dt to the section's comma list, so "3,5"
                     ' with ID_dt 8 becomes "3,5,8". Quotes are doubled so the value stays inside
                     ' the SQL literal.
-                    sSQL = "UPDATE PLAN_LopTinChi_TC SET ID_dts='" & dv(i)("ID_dts").ToString.Replace("'", "''") & "," & TreeViewChuyenNganh1.ID_dt & "' " & " WHERE ID_lop_tc=" & dv(i)("ID_lop_tc")
+                    sSQL = "UPDATE PLAN_LopTinChi_TC SET ID_dts='" & If(dv(i)("ID_dts").ToString.Trim = "", "", dv(i)("ID_dts").ToString.Replace("'", "''") & ",") & TreeViewChuyenNganh1.ID_dt & "' " & " WHERE ID_lop_tc=" & dv(i)("ID_lop_tc")
                     clsDanhmuc.Execute(sSQL)
                 End If
             Next
