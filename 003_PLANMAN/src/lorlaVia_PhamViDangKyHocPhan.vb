@@ -53,6 +53,7 @@ Public Class lorlaVia_PhamViDangKyHocPhan
                 grcHocPhanChon.DataSource = clsMonTC.HienThi_ESStkbPhamViDangKyHocPhanChon_DanhSach(mID_lop).DefaultView
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -62,7 +63,7 @@ Public Class lorlaVia_PhamViDangKyHocPhan
         ' the new Chon values.
         dv = grvHocPhan.DataSource
         Dim i As Integer
-        If dv.Count = 0 Then Exit Sub
+        If dv Is Nothing OrElse dv.Count = 0 Then Exit Sub
         For i = 0 To dv.Count - 1
             dv(i).Row("Chon") = optAll1.Checked
         Next
@@ -137,6 +138,8 @@ Public Class lorlaVia_PhamViDangKyHocPhan
                                 clsMonTC.ThemMoi_ESStkbPhamViDangKyHocPhan(dvLHP(i)("ID_mon"), mIIDlop)
                             End If
                         Catch ex As Exception
+                            dvLHPC.Table.Rows.Remove(row)
+                            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
                         End Try
                     End If
                 Next
@@ -180,7 +183,7 @@ Public Class lorlaVia_PhamViDangKyHocPhan
 
 
                         ' The stored record is removed before the grid row is deleted.
-                        clsMonTC.Xoa_ESStkbPhamViDangKyHocPhan(dvLHPC(i)("ID_mon"), mIIDlop)
+                        clsMonTC.Xoa_ESStkbPhamViDangKyHocPhan(dvLHPC(i)("ID_mon"), dvLHPC(i)("ID_lop"))
 
                         dvLHPC(i).Row.Delete()
                     End If
