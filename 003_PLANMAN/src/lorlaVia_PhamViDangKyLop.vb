@@ -84,6 +84,7 @@ Public Class lorlaVia_PhamViDangKyLop
             grcHocPhanChon.DataSource = clsMonTC.HienThi_ESStkbPhamViDangKyLopChon_DanhSach(mKy_dang_ky, mID_lop).DefaultView
             HienThi_ESSMon_Tin_chi()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
@@ -226,7 +227,7 @@ Public Class lorlaVia_PhamViDangKyLop
             ' The business object is rebuilt for the current registration term before reloading
             ' both grids.
             clsMonTC = New ESS.Bussines.MonTinChi_Bussines(mKy_dang_ky)
-            Dim mID_dt_list As Integer = trvLop.ID_dt_list
+            Dim mID_dt_list As String = trvLop.ID_dt_list
             Dim mFilterString As String = "1=1"
             Dim dv As DataView
             If optHocPhanDungKy.Checked Then
@@ -276,6 +277,7 @@ Public Class lorlaVia_PhamViDangKyLop
                                     End If
                                 End If
                             Catch ex As Exception
+                                dv2.Table.Rows.Remove(dr)
                             End Try
                         End If
                     Next
@@ -297,6 +299,7 @@ Public Class lorlaVia_PhamViDangKyLop
                             Dim dvMonTC_Loc As DataView = dvMonTC
                             dvMonTC_Loc.RowFilter = "ID_mon_tc=" & ID_mon_tc
                             For k As Integer = 0 To dvMonTC_Loc.Count - 1
+                                If CheckExist(dvMonTC_Loc(k)("ID_lop_tc"), mID_Lop_loop, dv2) Then Continue For
                                 dr = dv2.Table.NewRow
                                 dr("Chon") = False
                                 dr("ID_lop_tc") = dvMonTC_Loc(k)("ID_lop_tc")
@@ -348,7 +351,7 @@ Public Class lorlaVia_PhamViDangKyLop
                         dr("Ky_hieu_lop_tc") = dv1(i)("Ky_hieu_lop_tc")
                         dr("Ten_mon") = dv1(i)("Ten_mon")
                         dr("So_tin_chi") = dv1(i)("So_tin_chi")
-                        clsMonTC.Xoa_ESStkbPhamViDangKyLop(dv1(i)("ID_lop_tc"), mID_Lop_loop)
+                        clsMonTC.Xoa_ESStkbPhamViDangKyLop(dv1(i)("ID_lop_tc"), dv1(i)("ID_lop"))
                         ' Rows are deleted from last to first. A deleted row leaves the view, so
                         ' later indices shift down, and going backwards keeps the unvisited
                         ' indices valid.
