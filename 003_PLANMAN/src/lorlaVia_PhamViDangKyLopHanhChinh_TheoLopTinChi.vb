@@ -103,6 +103,7 @@ Public Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
                 grcHocPhanChon.DataSource = Dv1
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -202,8 +203,8 @@ Public Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
                             Dv1.Table.Rows.Add(drTarget)
 
                             ' The database row is written only for ID_lop > 0 and when it does not
-                            ' exist yet; if the save throws, the grid row stays and no message is
-                            ' shown.
+                            ' exist yet; if the save throws, the grid row is removed again and the
+                            ' error message is shown.
                             Try
                                 If ID_lop > 0 Then
                                     If clsMonTC.CheckExist_tkbPhamViDangKyLop(Dv(i)("ID_lop_tc"), ID_lop) = False Then
@@ -211,6 +212,8 @@ Public Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
                                     End If
                                 End If
                             Catch ex As Exception
+                                Dv1.Table.Rows.Remove(drTarget)
+                                Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
                             End Try
                         End If
                     Next
@@ -302,7 +305,7 @@ Public Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
                         drTarget("So_tin_chi") = Dv(i)("So_tin_chi")
                         ' No Try here: an exception from the delete ends the handler, leaving the
                         ' remaining checked rows in place.
-                        clsMonTC.Xoa_ESStkbPhamViDangKyLop(Dv(i)("ID_lop_tc"), ID_lop)
+                        clsMonTC.Xoa_ESStkbPhamViDangKyLop(Dv(i)("ID_lop_tc"), Dv(i)("ID_lop"))
                         Dv(i).Row.Delete()
                     End If
                 Next
