@@ -64,7 +64,7 @@ Public Class lorlaVia_PhanGiangVienGiangDay
         ' Loader is already True here, so setting SelectedValue fires the change handler and
         ' reloads both grids for the user's own department.
         If gobjUser.ID_Bomon > 0 Then
-            cmbID_khoa.SelectedValue = gobjUser.ID_Bomon
+            cmbID_khoa.SelectedValue = gobjUser.ID_khoa
             cmbID_khoa.Enabled = False
         End If
 
@@ -502,7 +502,7 @@ Public Class lorlaVia_PhanGiangVienGiangDay
                     fgLop.Item(ht.Row, "Giao_vien3") = Ho_ten
                     SQL = "UPDATE PLAN_LOPTINCHI_TC SET ID_CB3=N'" & ID_cb & "' WHERE ID_LOP_TC=" & CInt(fgLop.Item(ht.Row, "ID_LOP_TC"))
                 End If
-                clsDM.Execute(SQL)
+                If ht.Column >= 29 And ht.Column <= 31 Then clsDM.Execute(SQL)
             Else
                 Thongbao("Bạn chưa có quyền quản lý học phần khoa này !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
