@@ -114,6 +114,8 @@ Public Class lorlaVia_TaoHocKyDangKy
                 If (mcls.KiemTra_HocKyDangKy(itemHocKyDangKy) = True) Then
                     If (Thongbao("Thời gian học kỳ này đã tồn tại bạn có muốn cập nhật thời gian học cho học kỳ này không ?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes) Then
                         mcls.CapNhat_ESSHocKyDangKy(itemHocKyDangKy)
+                    Else
+                        Exit Sub
                     End If
                 Else
                     mcls.ThemMoi_ESSHocKyDangKy(itemHocKyDangKy)
@@ -190,6 +192,8 @@ Public Class lorlaVia_TaoHocKyDangKy
                 If (mcls.KiemTra_HocKyDangKy_TonTai(itemHocKyDangKy) = True) Then
                     If (Thongbao("Dữ liệu đợt này đã tạo, bạn có muốn xoá thông tin đợt đăng ký này không ?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes) Then
                         mcls.Xoa_ESSHocKyDangKy(itemHocKyDangKy)
+                    Else
+                        Exit Sub
                     End If
                 Else
                     ' A period that is not found is passed to delete without asking.
@@ -212,6 +216,8 @@ Public Class lorlaVia_TaoHocKyDangKy
                 bllKeHoachTuan = New ESS.Bussines.KeHoachTuan_BLL(cmbNam_hoc.Text)
             End If
         Catch ex As Exception
+            bllKeHoachTuan = New ESS.Bussines.KeHoachTuan_BLL
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
