@@ -125,7 +125,8 @@ Public Class lorlaVia_TaoHocKyDangKy_SuaMoTa
                 End If
             End If
         Catch ex As Exception
-
+            Me.txtMo_ta_chi_tiet.Text = ""
+            Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
