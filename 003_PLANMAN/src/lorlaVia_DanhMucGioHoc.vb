@@ -56,11 +56,13 @@ ORDER BY a.Tiet", False, CacheConnect.CacheExpiryTime.FiveMinutes)
     Private Sub btnSua_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles btnSua.ButtonClick
         Try
             Dim row = grvDanhSach.GetFocusedDataRow()
+            If IsNothing(row) Then Exit Sub
             Dim dialog = New lorlaVia_DanhMucGioHoc_Item(row)
             dialog.StartPosition = FormStartPosition.CenterScreen
             dialog.ShowDialog()
             ' Reloads only when the dialog leaves a true Tag.
             If dialog.Tag Then Load()
+            dialog.Dispose()
         Catch ex As Exception
 
         End Try
@@ -72,6 +74,7 @@ ORDER BY a.Tiet", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             dialog.StartPosition = FormStartPosition.CenterScreen
             dialog.ShowDialog()
             If dialog.Tag Then Load()
+            dialog.Dispose()
         Catch ex As Exception
 
         End Try
