@@ -59,6 +59,7 @@ Handles btnSua.ButtonClick
         Try
             Dim row As DataRow
             row = grvDanhSach.GetFocusedDataRow
+            If IsNothing(row) Then Return
             Dim rFm As New lorlaVia_DanhMucGioHocRangBuoc_Item(row)
             rFm.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
             rFm.ShowDialog()
