@@ -40,6 +40,7 @@ Public Class lorlaVia_DanhMucKyHieuGioThi
             frm.ShowDialog()
             ' Tag is read as a Boolean, and the list reloads only when the item form set it true.
             If frm.Tag Then Load()
+            frm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -51,6 +52,7 @@ Public Class lorlaVia_DanhMucKyHieuGioThi
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
             If frm.Tag Then Load()
+            frm.Dispose()
         Catch ex As Exception
 
         End Try
