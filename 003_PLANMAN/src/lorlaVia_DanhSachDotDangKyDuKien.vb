@@ -74,6 +74,7 @@ ORDER BY b.Dot, b.Tu_ngay, a.Dot", luHocKy.EditValue, luNamHoc.Text.Replace("'",
             If CBool(frm.Tag) Then
                 Call LoadData()
             End If
+            frm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -96,6 +97,7 @@ ORDER BY b.Dot, b.Tu_ngay, a.Dot", luHocKy.EditValue, luNamHoc.Text.Replace("'",
             If CBool(frm.Tag) Then
                 Call LoadData()
             End If
+            frm.Dispose()
 
         Catch ex As Exception
 
