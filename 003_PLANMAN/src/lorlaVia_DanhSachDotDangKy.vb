@@ -103,6 +103,7 @@ Public Class lorlaVia_DanhSachDotDangKy
                     Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     SaveLog(7213, mdlEnumNConst.LoaiSuKien.Sua, gobjUser.UserName & " sửa kỳ đăng ký " & v("Ky_dang_ky"))
                 End If
+                frm.Dispose()
             Else
                 Thongbao("Chưa có bản ghi nào, hãy tạo mới trước", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
@@ -122,6 +123,7 @@ Public Class lorlaVia_DanhSachDotDangKy
                 Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 SaveLog(7213, mdlEnumNConst.LoaiSuKien.Them, gobjUser.UserName & " thêm kỳ đăng ký ")
             End If
+            frm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -204,6 +206,7 @@ Public Class lorlaVia_DanhSachDotDangKy
                 Dim frm As New lorlaVia_RetoreDuLieuSinhVienDangKy(CInt(r!Ky_dang_ky), "STU_DanhSachLopTinChi")
                 frm.StartPosition = FormStartPosition.CenterScreen
                 frm.ShowDialog()
+                frm.Dispose()
             End If
         Catch ex As Exception
 
@@ -215,6 +218,7 @@ Public Class lorlaVia_DanhSachDotDangKy
             Dim frm As New lorlaVia_DanhSachKeHoachNam
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
 
         End Try
