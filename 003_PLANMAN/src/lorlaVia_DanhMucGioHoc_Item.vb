@@ -70,6 +70,7 @@ Public Class lorlaVia_DanhMucGioHoc_Item
     Private Sub btnLuu_Click(sender As Object, e As EventArgs) Handles btnLuu.Click
 
         Try
+            ErrorProvider1.Clear()
 
             ' A period number of 0 or below is refused.
             If nrTiet.Value <= 0 Then
@@ -111,6 +112,7 @@ Public Class lorlaVia_DanhMucGioHoc_Item
                                   New SqlClient.SqlParameter("@TimeEnd", dtpDenGio.Value.TimeOfDay),
                                   New SqlClient.SqlParameter("@TimeStartPractice", IIf(dtpTuGioKhac.Checked, dtpTuGioKhac.Value.TimeOfDay, DBNull.Value)),
                                   New SqlClient.SqlParameter("@TimeEndPractice", IIf(dtpDenGioKhac.Checked, dtpDenGioKhac.Value.TimeOfDay, DBNull.Value)))
+                btnLuu.Enabled = False
             End If
 
             ' This is reached only when the stored procedure call returned without throwing.
