@@ -90,6 +90,7 @@ Public Class lorlaVia_DanhMucGioHocRangBuoc_Item
     ''' </summary>
     Private Sub btnLuu_Click(sender As Object, e As EventArgs) Handles btnLuu.Click
         Try
+            ErrorProvider1.Clear()
             Dim ID_he As Integer = 0
             ' //Số tiết
             If nrTiet.Value <= 0 Then
@@ -158,6 +159,7 @@ Public Class lorlaVia_DanhMucGioHocRangBuoc_Item
                 params(12) = New SqlClient.SqlParameter("@Nam_hoc", luNamHoc.Text)
 
                 Connect.ExecuteSP("TKB_PLAN_GioHocRangBuoc_Insert", params)
+                btnLuu.Enabled = False
             End If
 
             Me.Tag = True
