@@ -38,6 +38,7 @@ Public Class lorlaVia_DanhMucGioThi_Item
     Private Sub btnLuu_Click(sender As Object, e As EventArgs) Handles btnLuu.Click
         'TKB_PLAN_GioThi_Update
         Try
+            Me.ErrorProvider1.Clear()
             If Me.nrTiet.Value <= 0 Then
                 Me.ErrorProvider1.SetError(Me.nrTiet, "Số tiết không phù hợp")
                 Exit Sub
@@ -74,6 +75,7 @@ Public Class lorlaVia_DanhMucGioThi_Item
                 para(7) = New SqlClient.SqlParameter("@TimeEnd", Me.dtpDenGio.Value.TimeOfDay)
                 para(8) = New SqlClient.SqlParameter("@Thu_tu_ca", Me.nrThu_tu_ca.Value)
                 Connect.ExecuteSP("TKB_PLAN_GioThi_Insert", para)
+                Me.btnLuu.Enabled = False
             End If
             ' Tag becomes True only after the stored procedure returns without throwing.
             Me.Tag = True
