@@ -29,6 +29,7 @@ Public Class lorlaVia_DanhMucKyHieuGioThi_Item
 
     Private Sub btnLuu_Click(sender As Object, e As EventArgs) Handles btnLuu.Click
         Try
+            Me.ErrorProvider1.Clear()
             ' Both periods must be above 0 and the end strictly after the start, so the shortest
             ' slot spans two periods, e.g. 3 to 4.
             If Not Me.nrTuTiet.Value > 0 Then
