@@ -613,4 +613,56 @@ Public Class DirectoryScreenTests
                             "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa & vbCrLf & "DELETE FROM dmHe WHERE ID_he = " & he)
         End Try
     End Sub
+
+    ' (Menu 413) A two-hour exam slot: its length is kept, so a later start moves the end by two hours.
+    <Fact>
+    Public Sub DanhMucGioThi_ATwoHourSlotsEndFollowsItsStart()
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (89, N'Ca thi dài')" & vbCrLf &
+                        "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (84, 89, N'6 giờ 00')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioThi()
+                frm.Show()
+                frm.grvDanhSach.FocusedRowHandle = RowOf(frm.grvDanhSach, "Tiet", 85)
+                Steps(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSach, frm.GridColumn6), "",
+                    Sub(d As lorlaVia_DanhMucGioThi_Item)
+                        d.nrTiet.Value = 87
+                        d.luCa.EditValue = 89
+                        d.dtpTuGio.Value = Date.Today.AddHours(7)
+                        d.dtpDenGio.Value = Date.Today.AddHours(9)
+                        d.dtpTuGio.Value = Date.Today.AddHours(8)
+                        d.btnLuu.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal("100000", Connect.ExecuteScalar("SELECT Gio_ket_thuc_code FROM dmGioThi WHERE Tiet = 86 AND Ca = 89"))
+        Finally
+            Connect.Execute("DELETE FROM dmGioThi WHERE Ca = 89" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 89")
+        End Try
+    End Sub
+
+    ' (Menu 413, Cài đặt ký hiệu) An exam slot symbol added and then saved again from the same dialog is stored once.
+    <Fact>
+    Public Sub DanhMucKyHieuGioThi_ASecondSaveAfterAnAdd_StoresTheSymbolOnce()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_DanhMucGioThi()
+                frm.Show()
+                Steps(Sub() frm.btnCaiDatKyHieu.PerformClick(), "",
+                    Sub(s As lorlaVia_DanhMucKyHieuGioThi)
+                        s.grvDanhSach.FocusedRowHandle = 0
+                        CatalogueScreenTests.PressCell(s.grvDanhSach, s.GridColumn6)
+                    End Sub,
+                    Sub(d As lorlaVia_DanhMucKyHieuGioThi_Item)
+                        d.nrTuTiet.Value = 1
+                        d.nrDenTiet.Value = 3
+                        d.txtKy_hieu.Text = "KH-2L"
+                        d.btnLuu.PerformClick()
+                        d.btnLuu.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM TCT_KyHieuGioThi WHERE Ky_hieu = N'KH-2L'")))
+        Finally
+            Connect.Execute("DELETE FROM TCT_KyHieuGioThi WHERE Ky_hieu = N'KH-2L'")
+        End Try
+    End Sub
 End Class
