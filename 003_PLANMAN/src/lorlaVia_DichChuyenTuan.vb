@@ -193,6 +193,7 @@ Public Class lorlaVia_DichChuyenTuan
                                     & " Den_tuan = Den_tuan + " & DeltaTuan & " " _
                                     & " WHERE ID_lop_tc = " & item("ID_lop_tc"))
                 Catch ex As Exception
+                    If loiDauTien Is Nothing Then loiDauTien = ex
                 End Try
             Next
 
