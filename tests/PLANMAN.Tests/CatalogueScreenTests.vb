@@ -268,4 +268,27 @@ Public Class CatalogueScreenTests
                             "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub DotDangKyNew_StoresTheChosenClassification_WithTheSemesterLeftEmpty()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim loai = CInt(Connect.ExecuteScalar("INSERT INTO dmPhanLoaiKyDangKy (isActive, Ten_phan_loai) VALUES (1, N'Phân loại thử') SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using d As New lorlaVia_DotDangKyNew(), answer As New Dialogs()
+                d.Show()
+                d.luHocKy.EditValue = Nothing
+                d.luNamHoc.EditValue = year
+                d.luDot.EditValue = 3
+                d.dtpTuNgay.Value = New Date(year, 12, 1)
+                d.dtpDenNgay.Value = New Date(year, 12, 20)
+                d.luID_phan_loai.EditValue = loai
+                d.btnLuu.PerformClick()
+            End Using
+            Assert.Equal(loai, CInt(Connect.ExecuteScalar("SELECT ID_phan_loai FROM PLAN_HocKyDangKy_TC WHERE Hoc_ky = 0 AND Dot = 3 AND Nam_hoc = N'" & year & "-" & (year + 1) & "'")))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Hoc_ky = 0 AND Dot = 3 AND Nam_hoc = N'" & year & "-" & (year + 1) & "'")
+            Connect.Execute("DELETE FROM dmPhanLoaiKyDangKy WHERE ID_phan_loai = " & loai)
+        End Try
+    End Sub
 End Class
