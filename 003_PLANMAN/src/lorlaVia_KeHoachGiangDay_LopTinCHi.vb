@@ -429,8 +429,8 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
 
     ''' <summary>
     ''' Builds a table of the term's credit classes that do not appear in PLAN_PhamViDangKyLop_TC.
-    ''' The combo values only decide whether this runs; the query does not filter by them. RowFilter
-    ''' on mdv is left set.
+    ''' The combo values only decide whether this runs; the query does not filter by them. As in the
+    ''' helper above, the caller's filter is kept.
     ''' </summary>
     Public Function dt_LopTinChi_KhongTheo_KhoaChuyenNganh(ByVal mdv As DataView) As DataTable
         If cmbID_chuyen_nganh.Text <> "" Or cmbKhoa_hoc.Text <> "" Then
@@ -486,6 +486,8 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
             dt.Columns.Add(New DataColumn("Ca_hoc"))
             dt.Columns.Add(New DataColumn("ID_lop_tc", GetType(Int32)))
             Dim nr As DataRow
+            Dim locGoc As String = mdv.RowFilter
+            mdv = New DataView(mdv.Table, "", mdv.Sort, DataViewRowState.CurrentRows)
             For i As Int32 = 0 To data.Rows.Count - 1
                 mdv.RowFilter = "ID_lop_tc=" & data.Rows(i)("ID_lop_tc")
 
@@ -533,6 +535,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
                     dt.Rows.Add(nr)
                 End If
             Next
+            dt.DefaultView.RowFilter = locGoc
             Return dt
         Else
             Return Nothing
@@ -1129,8 +1132,7 @@ Public Class lorlaVia_KeHoachGiangDay_LopTinCHi
 
     ''' <summary>
     ''' The search text is prefix-matched on Ten_mon or Ky_hieu, with single quotes doubled for the
-    ''' filter syntax. show_lop_All may then rebuild from this filtered view, and the
-    ''' unassigned-class helper overwrites the filter.
+    ''' filter syntax. show_lop_All may then rebuild from this filtered view.
     ''' </summary>
     Private Sub btnSearch_Click(sender As System.Object, e As System.EventArgs) Handles btnSearch.Click
         Try
