@@ -147,6 +147,7 @@ Public Class lorlaVia_KhungChuongTrinhDaoTao_GanHocPhan_ChoChuyenNganh
                 frm.ShowDialog(dv, mTen_he, mTen_chuyen_nganh, cmbID_chuyen_nganh_hep.Text, mKhoa_hoc)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
