@@ -33,4 +33,24 @@ Public Class CreditClassTests
             Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc IN (" & String.Join(",", New Integer() {lt, th1, th2, lt2}) & ")")
         End Try
     End Sub
+
+    ' A practice class not yet attached to any theory class (no link stored) is listed as not attached, and the approval
+    ' attaches it and says so.
+    <Fact>
+    Public Sub PracticeClassNotYetAttached_IsListed_AndTheApprovalAttachesIt()
+        Dim lt = NewClass("KT-LT", 0), th = NewClass("KT-TH", 1)
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_lop_lt = NULL WHERE ID_lop_tc = " & th)
+        Try
+            Using frm As New lorlaVia_KiemTraLopLyThuyetThucHanh(Chosen(lt, th)), answer As New Dialogs("Yes")
+                frm.Show()
+                Assert.NotNull(frm.grcDanhSach.DataSource)
+                Assert.Equal("Các lớp thực hành không thuộc lớp lý thuyết", frm.grvDanhSach.ViewCaption)
+                frm.btnDuyet.PerformClick()
+                Assert.Equal("Các lớp thực hành thuộc lớp lý thuyết", frm.grvDanhSach.ViewCaption)
+            End Using
+            Assert.Equal(lt, CInt(Chosen(th).Rows(0)("ID_lop_lt")))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc IN (" & lt & "," & th & ")")
+        End Try
+    End Sub
 End Class
