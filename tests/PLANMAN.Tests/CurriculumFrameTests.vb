@@ -390,4 +390,42 @@ Sub(f) SaveAs(f, file), "Yes")
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
+
+    ' A range that starts on a Sunday: that Sunday is week 1 alone, and the plan of the Monday-to-Sunday week after it shows
+    ' in week 2.
+    <Fact>
+    Public Sub KeHoachMonChiTietLienThong_RangeFromASunday_MakesThatSundayWeek1()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ LTS')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN LTS')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa LTS')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, ID_khoa, Ra_truong) VALUES (N'LTS-K1', " & idHe & ", 1, " & idCn & ", " & idKhoa & ", 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LTS-M1', N'Môn liên thông CN')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Ly_thuyet, Thuc_hanh) VALUES (" & idLop & ", " & idMon & ", 0, 30, 10)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, Tu_ngay, Den_ngay, So_tiet_ly_thuyet, So_tiet_thuc_hanh) VALUES (" & idKhMon & ", 0, '2030-03-11', '2030-03-17', 4, 2)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_KeHoachMonChiTietLienThong(), answer As New Dialogs()
+                frm.Show()
+                frm.luLop.ShowPopup()
+                Dim classes = frm.luLop.Properties.View
+                classes.SelectRow(RowOf(classes, "Ten_lop", "LTS-K1"))
+                frm.luLop.ClosePopup()
+                frm.dtpTuNgay.Value = New Date(2030, 3, 10)
+                frm.dtpDenNgay.Value = New Date(2030, 3, 24)
+                frm.btnTai.PerformClick()
+                Dim view = frm.grvDanhSach
+                Dim h = RowOf(view, "Ky_hieu", "LTS-M1")
+                Assert.Equal({"", "4/2", ""}, {"T.1", "T.2", "T.3"}.Select(Function(c) Convert.ToString(view.GetRowCellValue(h, c))).ToArray())
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class
