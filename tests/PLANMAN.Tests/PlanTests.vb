@@ -1256,4 +1256,43 @@ Public Class PlanTests
             DeleteTermPlan(namHoc)
         End Try
     End Sub
+
+    ' The bridging-course plan's class-count prompts offer the plan's stored class counts: accepted as offered, they stay.
+    <Fact>
+    Public Sub KeHoachMonChiTietLienThong_ClassCountPrompts_OfferTheStoredCounts()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LTP-M1', N'Môn liên thông lớp')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ LTP')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN LTP')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa LTP')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_chuyen_nganh, ID_khoa, Khoa_hoc, Ra_truong) VALUES (N'LTP-K1', " & idHe & ", " & idCn & ", " & idKhoa & ", 1, 0)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Ly_thuyet, Thuc_hanh, So_top, So_lop_LT) VALUES (" & idLop & ", " & idMon & ", 0, 30, 10, 2, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String)
+            Using frm As New lorlaVia_KeHoachMonChiTietLienThong(),
+                  answer = OnModal(seen, Sub(d) If d.AcceptButton IsNot Nothing Then d.AcceptButton.PerformClick())
+                frm.Show()
+                frm.luLop.ShowPopup()
+                Dim classes = frm.luLop.Properties.View
+                classes.SelectRow(Enumerable.Range(0, classes.RowCount).Single(Function(i) CStr(classes.GetRowCellValue(i, "Ten_lop")) = "LTP-K1"))
+                frm.luLop.ClosePopup()
+                frm.dtpTuNgay.Value = New Date(2030, 3, 4)
+                frm.dtpDenNgay.Value = New Date(2030, 3, 24)
+                frm.btnTai.PerformClick()
+                Dim view = frm.grvDanhSach
+                view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ky_hieu")) = "LTP-M1")
+                frm.btnCapNhatSoLopThucHanh.PerformClick()
+                frm.btnCapNhatSoLopLyThuyet.PerformClick()
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal("2,1", Connect.ExecuteScalar("SELECT CONCAT(So_top, ',', So_lop_LT) FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class
