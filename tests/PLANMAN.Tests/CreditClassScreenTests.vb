@@ -329,4 +329,50 @@ Public Class CreditClassScreenTests
             Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & room)
         End Try
     End Sub
+
+    ' With a cohort chosen, choosing a faculty lists only that faculty's classes of the cohort: KG-M3-01 (subject of a
+    ' department of faculty Khoa KG), not KG-M1-01.
+    <Fact>
+    Public Sub FacultyChosenWithACohort_ListsOnlyThatFacultysClasses()
+        Dim khoa = Id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa KG')")
+        Dim bm = Id("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn KG3', " & khoa & ")")
+        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'KG-M3', N'Môn kế hoạch 3', " & bm & ")")
+        Dim ltc As Integer = 0
+        Try
+            Run305(Nothing, Sub(frm, k, answer)
+                                Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Ky_hieu_lop_tc) VALUES (" & mon & ", " & k("ky") & ", 2, 30, N'KG-M3')")
+                                ltc = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, So_sv_min, So_sv_max, Huy_lop) VALUES (" & montc & ", N'KG-M3-01', 1, 20, 60, 0)")
+                                Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & ltc & ", 3, 1, 3, '" & (Date.Today.Year + 3) & "-09-03', '" & (Date.Today.Year + 3) & "-12-16')")
+                                Connect.Execute("INSERT INTO PLAN_PhamViDangKyLop_TC (ID_lop_tc, ID_lop) VALUES (" & ltc & ", " & k("lop") & ")")
+                                frm.cmbKhoa_hoc.SelectedValue = Date.Today.Year + 3
+                                frm.btnView.PerformClick()
+                                frm.cmbID_khoa.SelectedIndex = -1
+                                frm.cmbID_khoa.SelectedValue = khoa
+                                Assert.Equal({"KG-M3-01"}, CType(frm.fg.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Ten_lop_tc"))).Distinct())
+                                ' A search then replaces the faculty filter on the cohort's classes, not on the faculty's.
+                                frm.txtSearch.Text = "KG-M1"
+                                frm.btnSearch.PerformClick()
+                                Assert.Equal({"KG-M1-01"}, CType(frm.fg.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CStr(r("Ten_lop_tc"))).Distinct())
+                            End Sub)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & ltc)
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ltc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & mon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & bm)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & khoa)
+        End Try
+    End Sub
+
+    ' Typing in the search box narrows the list to the subjects whose name or code starts with the text.
+    <Fact>
+    Public Sub TypingInTheSearchBox_NarrowsTheList()
+        Run305(Nothing, Sub(frm, k, answer)
+                            frm.txtSearch.Text = "KG-M1"
+                            Assert.Equal(1, CType(frm.fg.DataSource, DataView).Count)
+                            frm.txtSearch.Text = "KG-X"
+                            Assert.Equal(0, CType(frm.fg.DataSource, DataView).Count)
+                        End Sub)
+    End Sub
 End Class
