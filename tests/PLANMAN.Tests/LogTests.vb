@@ -25,4 +25,19 @@ Public Class LogTests
             Connect.Execute("DELETE FROM SYS_SuKienNguoiDung WHERE Noi_dung IN (N'Thêm cơ sở thử nhật ký', N'Sửa hôm trước')")
         End Try
     End Sub
+
+    ' The history of a credit class's sessions (lorlaVia_LogSuKien) shows a session from the 10th period as period 10.
+    <Fact>
+    Public Sub LogSuKien_ShowsATwoDigitPeriod()
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC_Log (ActionFlag, ID_lop_tc, RecID, Thu, Tiet, So_tiet) VALUES (1, 909066, 0, 2, 9, 2)")
+        Try
+            Using frm As New lorlaVia_LogSuKien(Nothing, 909066, 0), answer As New Dialogs()
+                frm.Show()
+                Assert.Empty(answer.Seen)
+                Assert.Equal("10", CStr(frm.grvDanhSach.GetRowCellValue(0, "Tiet")))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC_Log WHERE ID_lop_tc = 909066")
+        End Try
+    End Sub
 End Class
