@@ -146,7 +146,7 @@ LB1:
                             tb = "INSERT INTO PLAN_MONTINCHI_TC (Ky_dang_ky,Ky_hieu_lop_tc,ID_mon,So_tin_chi,He_so,Ly_thuyet,Thuc_hanh,Bai_tap,Bai_tap_lon) VALUES (" & mKy_dang_ky & ",N'" & tb_import.Rows(i)("Ma_HP").ToString.Trim.Replace("'", "''") & "',"
                             ' Weight and hour split are copied from the first programme detail row
                             ' found for the subject.
-                            tb = tb & tb_chung.Rows(0)("ID_mon") & "," & Convert.ToDecimal(tb_import.Rows(i)("So_tin_chi"), CultureInfo.InvariantCulture).ToString(CultureInfo.InvariantCulture) & "," & Convert.ToString(tb1.Rows(0)("He_so"), CultureInfo.InvariantCulture) & "," & tb1.Rows(0)("Ly_thuyet") & "," & tb1.Rows(0)("Thuc_hanh") & "," & tb1.Rows(0)("Bai_tap") & "," & tb1.Rows(0)("Bai_tap_lon") & ")"
+                            tb = tb & tb_chung.Rows(0)("ID_mon") & "," & Convert.ToDecimal(tb_import.Rows(i)("So_tin_chi"), CultureInfo.InvariantCulture).ToString(CultureInfo.InvariantCulture) & "," & Convert.ToString(tb1.Rows(0)("He_so"), CultureInfo.InvariantCulture) & "," & Convert.ToString(tb1.Rows(0)("Ly_thuyet"), CultureInfo.InvariantCulture) & "," & Convert.ToString(tb1.Rows(0)("Thuc_hanh"), CultureInfo.InvariantCulture) & "," & Convert.ToString(tb1.Rows(0)("Bai_tap"), CultureInfo.InvariantCulture) & "," & Convert.ToString(tb1.Rows(0)("Bai_tap_lon"), CultureInfo.InvariantCulture) & ")"
                             W.Execute(tb)
                             ' After creating the course record, this jumps back to the lookup so
                             ' the same import row now takes the section branch and gets its
