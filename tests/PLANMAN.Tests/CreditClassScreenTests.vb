@@ -375,4 +375,17 @@ Public Class CreditClassScreenTests
                             Assert.Equal(0, CType(frm.fg.DataSource, DataView).Count)
                         End Sub)
     End Sub
+
+    ' 302 "Thêm cặp tiết": an emptied count is refused with a message and the dialog stays open.
+    <Fact>
+    Public Sub AddingSessions_AnEmptyCountIsRefusedWithAMessage()
+        Using answer As New Dialogs("OK"), n As New lorlaVia_LopHocPhan_SoCapTiet()
+            n.Show()
+            n.txtSo_cap_tiet.Text = ""
+            n.Button1.PerformClick()
+            Assert.Null(n.Tag)
+            Assert.True(n.Visible)
+            Assert.NotEmpty(answer.Seen)
+        End Using
+    End Sub
 End Class

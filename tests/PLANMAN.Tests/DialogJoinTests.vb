@@ -301,4 +301,44 @@ Public Class DialogJoinTests
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
         End Try
     End Sub
+
+    ' 302 subject list, "Thêm học phần tín chỉ": 90 students over 3 practice groups give each group a maximum of 30.
+    <Fact>
+    Public Sub CreditPlan_NewSubjectsGroupsShareTheMaximumEvenly()
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC-G', N'TC Môn chia nhóm')")
+        Dim dt As Integer = 0
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (96, N'Ca TC 1'), (97, N'Ca TC 2')")
+        Try
+            CreditClassScreenTests.Run(Sub(f)
+                                           Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_TaoLop)
+                                           If d Is Nothing Then Return
+                                           d.cmbID_he.SelectedValue = CInt(Connect.ExecuteScalar("SELECT ID_he FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt))
+                                           d.cmbKhoa_hoc.SelectedValue = 2099
+                                           d.cmbKy_thu.SelectedIndex = 0
+                                           d.grvHocPhanTC.FocusedRowHandle = 0
+                                           d.grvHocPhanTC.SelectRow(0)
+                                           d.txtSo_lop_tc.Text = "1"
+                                           d.txtSo_sv_max.Text = "90"
+                                           d.txtSo_nhom.Text = "3"
+                                           d.cmdAdd.PerformClick()
+                                       End Sub,
+                                       Sub(frm, k)
+                                           dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, Khoa_hoc) VALUES (" & k("he") & ", 2099)")
+                                           Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh, Ly_thuyet, Thuc_hanh, He_so) VALUES (" & dt & ", " & mon & ", 1, 2, 30, 15, 1)")
+                                           frm.Them_HocPhan.PerformClick()
+                                           Dim id = CInt(Connect.ExecuteScalar("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & k("ky") & " AND ID_mon = " & mon))
+                                           Dim groups = Connect.SelectTable("SELECT So_sv_max FROM PLAN_LopTinChi_TC WHERE ID_lop_lt <> 0 AND ID_mon_tc = " & id)
+                                           Assert.Equal({"30", "30", "30"}, groups.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+                                           Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & id & ")")
+                                           Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & id)
+                                           Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & id)
+                                           Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & id)
+                                       End Sub)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & dt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca IN (96, 97)")
+        End Try
+    End Sub
 End Class
