@@ -50,7 +50,7 @@ dbo.dmMonHoc td2 ON a.ID_mon_tuong_duong2 = td2.ID_mon", False, CacheConnect.Cac
                 LoadDs()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
