@@ -49,6 +49,7 @@ Public Class lorlaVia_MonChaCon_DanhSach
             ' the list is not reloaded.
             If frm.Tag Then Me.Load()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -63,6 +64,7 @@ Public Class lorlaVia_MonChaCon_DanhSach
             Call frm.ShowDialog()
             If frm.Tag Then Me.Load()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
