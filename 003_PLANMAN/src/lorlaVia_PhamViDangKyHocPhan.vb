@@ -74,7 +74,7 @@ Public Class lorlaVia_PhamViDangKyHocPhan
         Dim dv As New DataView
         dv = grvHocPhanChon.DataSource
         Dim i As Integer
-        If dv.Count = 0 Then Exit Sub
+        If dv Is Nothing OrElse dv.Count = 0 Then Exit Sub
         For i = 0 To dv.Count - 1
             dv(i).Row("Chon") = optAll2.Checked
         Next
