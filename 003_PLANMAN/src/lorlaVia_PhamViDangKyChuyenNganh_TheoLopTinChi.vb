@@ -124,7 +124,7 @@ Public Class lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi
     Private Sub chkSelectAll1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optAll1.CheckedChanged
         Dim Dv As New DataView
         Dv = grvHocPhan.DataSource
-        If Dv.Count = 0 Then Exit Sub
+        If Dv Is Nothing OrElse Dv.Count = 0 Then Exit Sub
         For i As Integer = 0 To Dv.Count - 1
             ' Writing through Row also changes the underlying table. Reassigning DataSource makes
             ' the grid show the change.
@@ -136,7 +136,7 @@ Public Class lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi
     Private Sub optAll2_CheckedChanged(sender As Object, e As EventArgs) Handles optAll2.CheckedChanged
         Dim Dv As New DataView
         Dv = grvHocPhanChon.DataSource
-        If Dv.Count = 0 Then Exit Sub
+        If Dv Is Nothing OrElse Dv.Count = 0 Then Exit Sub
         For i As Integer = 0 To Dv.Count - 1
             Dv.Item(i).Row.Item("Chon") = optAll2.Checked
         Next
