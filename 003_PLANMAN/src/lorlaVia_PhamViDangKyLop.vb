@@ -102,6 +102,7 @@ Public Class lorlaVia_PhamViDangKyLop
     Private Sub chkSelectAll1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optAll1.CheckedChanged
         Dim dv As New DataView
         dv = grvHocPhan.DataSource
+        If dv Is Nothing Then Exit Sub
         Dim n As Integer = dv.Count
         If n = 0 Then Exit Sub
         For i = 0 To n - 1
@@ -113,6 +114,7 @@ Public Class lorlaVia_PhamViDangKyLop
     Private Sub optAll2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optAll2.CheckedChanged
         Dim dv As New DataView
         dv = grvHocPhanChon.DataSource
+        If dv Is Nothing Then Exit Sub
         Dim n As Integer = dv.Count
         If n = 0 Then Exit Sub
         For i = 0 To n - 1
