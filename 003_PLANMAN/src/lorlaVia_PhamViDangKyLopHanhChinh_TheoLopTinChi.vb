@@ -126,7 +126,7 @@ Public Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
         Dim Dv As New DataView
         Dv = grvHocPhan.DataSource
         Dim i As Integer
-        If Dv.Count = 0 Then
+        If Dv Is Nothing OrElse Dv.Count = 0 Then
             Exit Sub
         End If
         For i = 0 To Dv.Count - 1
@@ -139,7 +139,7 @@ Public Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
         Dim Dv As New DataView
         Dv = grvHocPhanChon.DataSource
         Dim i As Integer
-        If Dv.Count = 0 Then
+        If Dv Is Nothing OrElse Dv.Count = 0 Then
             Exit Sub
         End If
         For i = 0 To Dv.Count - 1
