@@ -318,6 +318,7 @@ Public Class lorlaVia_PhamViDangKyLop
                                         End If
                                     End If
                                 Catch ex As Exception
+                                    dv2.Table.Rows.Remove(dr)
                                 End Try
                             Next
                         End If
