@@ -259,6 +259,8 @@ Public Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
                                         End If
                                     End If
                                 Catch ex As Exception
+                                    Dv1.Table.Rows.Remove(drTarget)
+                                    Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
                                 End Try
                             Next
                         End If
