@@ -219,8 +219,8 @@ Public Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
                     Next
                 Else
                     ' Course mode: the full section list is reloaded and filtered by ID_mon_tc so
-                    ' every section of each checked course is added. Here the lower grid is not
-                    ' checked for existing rows; only the database check stops a second save.
+                    ' every section of each checked course is added, skipping a section already
+                    ' listed for this class.
                     Dim Dv2 As DataView
                     ' With optAn_LopDaPhan checked, "0" is passed in place of ID_lop_tcs.
                     If optAn_LopDaPhan.Checked = False Then
@@ -243,6 +243,7 @@ Public Class lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi
                             ID_mon_tc = Dv(i)("ID_mon_tc")
                             Dv2.RowFilter = "ID_mon_tc=" & ID_mon_tc
                             For j = 0 To Dv2.Count - 1
+                                If CheckExist(Dv2(j)("ID_lop_tc"), ID_lop, Dv1) Then Continue For
                                 drTarget = Dv1.Table.NewRow
                                 drTarget("Chon") = False
                                 drTarget("ID_lop_tc") = Dv2(j)("ID_lop_tc")
