@@ -440,4 +440,34 @@ Public Class StatisticsTests
             DeleteRegistrations(ids)
         End Try
     End Sub
+
+    ' (dialog lorlaVia_MucDoTrungPhong, from 514's chart button) the share of a subject's retake students whose class has a
+    ' session at each period, counting only sessions inside the weeks picked: 12 of 40 in weeks 1-5 is 30 %.
+    <Fact>
+    Public Sub MucDoTrungPhong_ShowsThePercentOfStudentsWithASessionInThePickedWeeks()
+        Dim ids = NewRegistrations()
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_lops = N'" & ids(4) & "' WHERE ID_lop_tc = " & ids(3))
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & ids(3) & ", 0, 0, 3, 1, 5), (" & ids(3) & ", 1, 0, 3, 10, 15)")
+        Connect.Execute("INSERT INTO PLAN_ThongKe_HocLaiCaiThien_TheoCoSo (ID_ky_dang_ky, ID_mon, Tong_so_sinhvien) VALUES (" & ids(0) & ", " & ids(1) & ", 40)")
+        Connect.Execute("INSERT INTO PLAN_ThongKe_HocLaiCaiThien_TheoCoSo_SUB (ID_ky_dang_ky, ID_mon, ID_lop, So_sinh_vien_HL_N1, So_sinh_vien_HL_N2, So_sinh_vien_CaiThien1, So_sinh_vien_CaiThien2) VALUES (" & ids(0) & ", " & ids(1) & ", " & ids(4) & ", 12, 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_MucDoTrungPhong(ids(1), ids(0), "Môn thống kê"), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = NamHoc
+                frm.cmbDot.Text = "1"
+                frm.txtTu_tuan.Value = 1
+                frm.txtDen_tuan.Value = 5
+                frm.btnTai.PerformClick()
+                Dim first = CType(frm.grcDanhSach.DataSource, DataTable).Rows(0)
+                Assert.Equal({"30 %", "0 %"}, {first("T_0"), first("T_1")})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ThongKe_HocLaiCaiThien_TheoCoSo_SUB WHERE ID_ky_dang_ky = " & ids(0))
+            Connect.Execute("DELETE FROM PLAN_ThongKe_HocLaiCaiThien_TheoCoSo WHERE ID_ky_dang_ky = " & ids(0))
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ids(3))
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
 End Class
