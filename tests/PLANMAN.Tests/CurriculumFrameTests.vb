@@ -428,4 +428,36 @@ Sub(f) SaveAs(f, file), "Yes")
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
+
+    ' With a major picked in the tree, the ticked subject is opened to each of its classes; its rows ticked, it is removed from each again.
+    <Fact>
+    Public Sub PhamViDangKyHocPhan_ForTheClassesOfAMajor_RemovesTheTickedSubjectFromEachClass()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ PW')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'CN PW')")
+        Dim idDt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he) VALUES (" & idHe & ")")
+        Subject(idDt, "PW-M1", 1, 0)
+        Dim lops = {"PW-K1", "PW-K2"}.Select(Function(n) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, ID_khoa, ID_dt, Nien_khoa, Ra_truong) VALUES (N'" & n & "', " & idHe & ", 1, " & idCn & ", 0, " & idDt & ", N'2024-2028', 0)")).ToArray()
+        Dim ofLops = " WHERE ID_lop IN (" & String.Join(",", lops) & ")"
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_PhamViDangKyHocPhan(), answer As New Dialogs()
+                frm.Show()
+                frm.trvLop.trvLop.SelectedNode = FindNode(frm.trvLop.trvLop.Nodes, "C.Ngành: CN PW")
+                frm.grvHocPhan.SetRowCellValue(RowOf(frm.grvHocPhan, "Ky_hieu", "PW-M1"), "Chon", True)
+                frm.cmdAdd.PerformClick()
+                Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_PhamViDangKyHocPhan_TC" & ofLops)))
+                frm.optAll2.Checked = True
+                frm.cmdRemove.PerformClick()
+                Assert.Equal(0, frm.grvHocPhanChon.RowCount)
+                Assert.Empty(answer.Seen)
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_PhamViDangKyHocPhan_TC" & ofLops)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyHocPhan_TC" & ofLops)
+            Connect.Execute("DELETE FROM STU_Lop" & ofLops)
+            RemoveCurriculum(idDt)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class
