@@ -388,4 +388,32 @@ Public Class CreditClassScreenTests
             Assert.NotEmpty(answer.Seen)
         End Using
     End Sub
+
+    ' (dialog lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi) with the major of two classes picked in the tree, the ticked credit
+    ' class is opened to both classes; its rows ticked, it is removed from both again.
+    <Fact>
+    Public Sub DistributingTheCreditClasses_ToTheClassesOfAMajor_RemovesThemFromEachClass()
+        Dim lop2 As Integer = 0
+        Try
+            Run305(Sub(f)
+                       Dim d = TryCast(f, lorlaVia_PhamViDangKyLopHanhChinh_TheoLopTinChi)
+                       If d Is Nothing Then Return
+                       Dim majors = d.trvLop.trvLop.Nodes.Cast(Of TreeNode)().SelectMany(Function(h) h.Nodes.Cast(Of TreeNode)()).SelectMany(Function(kh) kh.Nodes.Cast(Of TreeNode)())
+                       d.trvLop.trvLop.SelectedNode = majors.Single(Function(n) n.Text = "C.Ngành: KG-CN")
+                       CType(d.grvHocPhan.DataSource, DataView).Cast(Of DataRowView)().Single(Function(r) CStr(r("Ten_lop_hp")) = "KG-M1-01")("Chon") = True
+                       d.cmdAdd.PerformClick()
+                       Assert.Equal(2, d.grvHocPhanChon.RowCount)
+                       d.optAll2.Checked = True
+                       d.cmdRemove.PerformClick()
+                   End Sub,
+                   Sub(frm, k, answer)
+                       lop2 = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Ra_truong) VALUES (N'KG-Lớp2', 1, 0, " & (Date.Today.Year + 3) & ", " & k("cn") & ", 0, 0)")
+                       frm.cmdPhanBo_LopTinChi.PerformClick()
+                       Assert.Equal(0, Count("PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & k("ltc")))
+                   End Sub)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop = " & lop2)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & lop2)
+        End Try
+    End Sub
 End Class
