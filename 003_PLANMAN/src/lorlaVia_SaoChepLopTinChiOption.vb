@@ -97,6 +97,7 @@ Partial Public Class lorlaVia_SaoChepLopTinChiOption
                 luTu_den_tuan.DataSource = dtKHT.DefaultView.ToTable
             End If
         Catch ex As Exception
+            Thongbao(ex.ToString, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
