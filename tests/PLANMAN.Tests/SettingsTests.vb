@@ -140,6 +140,34 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub TaoHocKyDangKy_AnsweringNoToTheUpdateOfAnExistingPeriod_ReportsNoSuccessAndKeepsTheFormOpen()
+        Dim namHoc = (Date.Now.Year + 6) & "-" & (Date.Now.Year + 7)
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '2020-09-02', '2020-09-08'), (" & idKh & ", 2, '2020-09-09', '2020-09-15')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '2020-09-02', '2020-09-08')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim result As DialogResult = DialogResult.Abort
+            Using frm As New lorlaVia_TaoHocKyDangKy(), m As New Modal(Sub(f)
+                                                                              If TypeOf f Is lorlaVia_TaoHocKyDangKy Then
+                                                                                  CType(f, lorlaVia_TaoHocKyDangKy).cmdAdd.PerformClick()
+                                                                                  result = f.DialogResult
+                                                                              End If
+                                                                          End Sub)
+                frm.ShowDialog(1, 1, namHoc, New Date(2020, 9, 2), New Date(2020, 9, 15), False)
+                Assert.Contains(m.Seen, Function(s) s.Contains("đã tồn tại"))
+                Assert.DoesNotContain(m.Seen, Function(s) s.Contains("Cập nhật thành công"))
+            End Using
+            Assert.Equal(DialogResult.None, result)
+            Assert.Equal(New Date(2020, 9, 8), CDate(Connect.ExecuteScalar("SELECT Den_ngay FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & idKh)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ParameterScreens_SaveTheValuesEditedInTheirGrids()
         Dim tables = {"PLAN_ThamSoTuDong", "Plan_ThamSoDiTruyen", "Plan_ThamSoDanhGiaThichNghi"}
         Dim ids = tables.Select(Function(t) NewId("INSERT INTO " & t & " (Ten_tham_so, Toan_tu, Gia_tri, isActive) VALUES (N'ST-thử', N'<=', 1, 0)")).ToArray()
