@@ -340,6 +340,54 @@ Public Class StatisticsTests
     End Sub
 
     <Fact>
+    Public Sub TaoLopTinChi_ThongKe_RebuildingAClassDetailPlan_DropsTheWeeksOutsideThePlannedRange()
+        Dim ids = NewRegistrations()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & NamHoc & "', 1, 3)")
+        Dim w1 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '" & Year & "-09-04', '" & Year & "-09-10')")
+        Dim w2 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 2, '" & Year & "-09-11', '" & Year & "-09-17')")
+        Dim w3 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 3, '" & Year & "-09-18', '" & Year & "-09-24')")
+        Connect.Execute("UPDATE dmChuyenNganh SET ID_nganh = " & NewId("INSERT INTO dmNganh (Ten_nganh) VALUES (N'Ngành thống kê')") & " WHERE ID_chuyen_nganh = " & ids(7))
+        Dim idPlan = NewId("INSERT INTO PLAN_THONGKE_SOLIEU_DUBAO_KEHOACH_MONTINCHI (ID_kh_tu_tuan, ID_kh_den_tuan, So_tiet_tuan, So_lop_tc, Hoc_ky, Nam_hoc, ID_mon, So_hoc_trinh, Ly_thuyet) VALUES (" & w1 & ", " & w2 & ", 3, 1, 1, N'" & NamHoc & "', " & ids(1) & ", 3, 30)")
+        Connect.Execute("INSERT INTO PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH_DACHON (ID_lop, ID_kh_lop_tc, So_sv_nganh1, So_sv_hoc_lai_nganh1, So_sv_du_dieu_kien_hoc_nganh1, So_sv_nganh2, So_sv_hoc_lai_nganh2, So_sv_du_dieu_kien_hoc_nganh2, Tong_so, Dung_ky) VALUES (" & ids(4) & ", " & idPlan & ", 2, 0, 2, 0, 0, 0, 2, 1)")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (Hoc_ky, Nam_hoc, ID_lop, ID_mon, Ly_thuyet, So_hoc_trinh) VALUES (1, N'" & NamHoc & "', " & ids(4) & ", " & ids(1) & ", 30, 3)")
+        For Each w In {w1, w2, w3}
+            Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_tuan, ID_kh_mon, So_tiet_ly_thuyet) VALUES (" & w & ", " & idKhMon & ", 2)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_TaoLopTinChi_ThongKe(), t As New Timer With {.Interval = 50}
+                Dim started As Boolean = False
+                AddHandler t.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x IsNot frm).ToList()
+                                           f.Close()
+                                       Next
+                                       If started OrElse Not frm.Visible Then Return
+                                       started = True
+                                       frm.BeginInvoke(Sub()
+                                                           frm.cmdKeHoach_ChiTiet.PerformClick()
+                                                           frm.Close()
+                                                       End Sub)
+                                   End Sub
+                t.Start()
+                frm.ShowDialog(ids(1), 3, 30, 1, NamHoc)
+            End Using
+            Dim weeks = Connect.SelectTable("SELECT ID_kh_tuan, So_tiet_ly_thuyet FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon & " ORDER BY ID_kh_tuan")
+            Assert.Equal({w1 & ":3", w2 & ":3"}, weeks.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_mon = " & ids(1))
+            Connect.Execute("DELETE FROM PLAN_THONGKE_SOLIEU_DUBAO_LOPHANHCHINH_DACHON WHERE ID_lop = " & ids(4))
+            Connect.Execute("DELETE FROM PLAN_THONGKE_SOLIEU_DUBAO_KEHOACH_MONTINCHI WHERE ID_mon = " & ids(1))
+            Connect.Execute("DELETE FROM dmNganh WHERE ID_nganh IN (SELECT ID_nganh FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & ids(7) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & idKh)
+            Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & NamHoc & "'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ThongKeHocLai_caiThien_MoLop_CountsTheStudentsToRetakeEachCurriculumSubject()
         Dim ids = NewRegistrations()
         Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
