@@ -79,4 +79,34 @@ Public Class BusyScheduleTests
         Assert.True(Program.SignIn("admin"))
         Assert.Equal("2|11/09/2020|Họp khoa|1|3|Họp khoa", AddEditDelete(New lorlaVia_QuanLyNgayBan(), Nothing, "PLAN_SuKienKhacTinChi_TC", "Noi_dung"))
     End Sub
+
+    <Fact>
+    Public Sub NgayBan_ChangingTheYear_ListsOnlyTheNewPlansPeriods()
+        Dim year As Integer = Date.Today.Year + 3, ids As New List(Of Integer)
+        For Each y In {year, year + 1}
+            Dim namHoc As String = y & "-" & (y + 1)
+            Dim idKh = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "') SELECT @@IDENTITY"))
+            Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'" & namHoc & "', 1, 1)")
+            Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & idKh & ", 1, '" & y & "-09-02', '" & y & "-09-08')")
+            ids.Add(idKh)
+        Next
+        Connect.Execute("INSERT INTO PLAN_SuKienKhacTinChi_TC (ID_kh, Tuan_thu, Ngay, Noi_dung, Tu_tiet, Den_tiet) VALUES (" & ids(0) & ", 1, '" & year & "-09-03', N'Họp', 1, 3)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_QuanLyNgayBan(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = year
+                frm.cmbHoc_ky.SelectedValue = 1
+                Dim view = CType(frm.grcDanhSach.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                Assert.Equal(1, view.RowCount)
+                frm.cmbNam_hoc.SelectedValue = year + 1
+                Assert.Equal(0, view.RowCount)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SuKienKhacTinChi_TC WHERE ID_kh IN (" & ids(0) & ", " & ids(1) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh IN (" & ids(0) & ", " & ids(1) & ")")
+            Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc IN (N'" & year & "-" & (year + 1) & "', N'" & (year + 1) & "-" & (year + 2) & "')")
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh IN (" & ids(0) & ", " & ids(1) & ")")
+        End Try
+    End Sub
 End Class
