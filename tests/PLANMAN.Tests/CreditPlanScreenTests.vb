@@ -147,4 +147,26 @@ Public Class CreditPlanScreenTests
             Connect.Execute("DELETE FROM PLAN_GiaoVien WHERE ID_cb LIKE N'TB-X%'")
         End Try
     End Sub
+
+    ' (Menu 705:) filtering up to a day lists the notices sent during that day.
+    <Fact>
+    Public Sub Notices_FilterUpToADay_ListsThatDaysNotices()
+        Assert.True(Program.SignIn("admin"))
+        Dim tb = CInt(Connect.ExecuteScalar("INSERT INTO Plan_ThongBao (Tieu_de, ID_cb_tao, Ngay_gui) VALUES (N'TB lọc thử', N'" & gobjUser.UserID & "', '" & Date.Today.ToString("yyyy-MM-dd") & " 10:30') SELECT @@IDENTITY"))
+        Try
+            Using frm As New lorlaVia_QuanLyNotification(), answer As New Dialogs()
+                frm.Show()
+                Dim until As Date = Date.Now.AddSeconds(20)
+                Do Until CBool(GetType(lorlaVia_QuanLyNotification).GetField("mLoad", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)) OrElse Date.Now > until
+                    Application.DoEvents()
+                Loop
+                frm.dtpDen_ngay.Checked = True
+                frm.dtpDen_ngay.Value = Date.Today
+                frm.btnLoc.PerformClick()
+                Assert.Contains(tb, Enumerable.Range(0, frm.grvDanhSach.RowCount).Select(Function(r) CInt(frm.grvDanhSach.GetRowCellValue(r, "ID_thong_bao"))))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM Plan_ThongBao WHERE ID_thong_bao = " & tb)
+        End Try
+    End Sub
 End Class
