@@ -182,6 +182,18 @@ Public Class lorlaVia_QuyDinhTenLopTinChi
         End Try
     End Sub
 
+    Private Sub DanhLaiSTT()
+        With grvDanhSach
+            Dim rows As New List(Of DataRow)
+            For i As Integer = 0 To .DataRowCount - 1
+                rows.Add(.GetDataRow(i))
+            Next
+            For i As Integer = 0 To rows.Count - 1
+                rows(i)("STT") = i
+            Next
+        End With
+    End Sub
+
     ''' <summary>
     ''' Swaps STT between the focused row and the one above it. For example, handle 2 gets STT 1 and
     ''' the row at handle 1 gets STT 2. The change stays in memory until btnLuu. Handle 0 does
@@ -195,6 +207,7 @@ Public Class lorlaVia_QuyDinhTenLopTinChi
                 If (rowHandle > 0) Then
                     Dim rowCurrent As DataRow = .GetDataRow(rowHandle)
                     Dim rowUp As DataRow = .GetDataRow(rowHandle - 1)
+                    DanhLaiSTT()
                     rowCurrent("STT") = rowHandle - 1
                     rowUp("STT") = rowHandle
                     .FocusedRowHandle = rowHandle - 1
@@ -216,6 +229,7 @@ Public Class lorlaVia_QuyDinhTenLopTinChi
                 If (rowHandle < (.DataRowCount - 1)) Then
                     Dim rowCurrent As DataRow = .GetDataRow(rowHandle)
                     Dim rowDown As DataRow = .GetDataRow(rowHandle + 1)
+                    DanhLaiSTT()
                     rowCurrent("STT") = rowHandle + 1
                     rowDown("STT") = rowHandle
                     .FocusedRowHandle = rowHandle + 1
