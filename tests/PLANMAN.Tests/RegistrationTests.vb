@@ -304,4 +304,23 @@ Public Class RegistrationTests
             Remove(k)
         End Try
     End Sub
+
+    ' Deleting a registration also takes the student out of the class linked to it (ID_lop_con) and gives that class
+    ' its place back.
+    <Fact>
+    Public Sub TheoKeHoach_DeletesTheRegistrationAndFreesThePlaceOfItsLinkedClass()
+        Dim k = MakeData()
+        Dim con = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_max, Cho_trong, ID_lop_con) VALUES (" & k("montc") & ", N'DK-L1-C', 2, 0, 0, 0, 40, 39, " & k("ltc") & ")")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Rut_bot_hoc_phan, Duyet) VALUES (N'DK-SV1', " & k("ltc") & ", 0, 0, 1), (N'DK-SV1', " & con & ", 0, 0, 1)")
+        Try
+            Using answer As New Dialogs("Yes"), frm = OpenTheoKeHoach(k)
+                PressInRow(frm.bgrvDanhSach, frm.colXoa)
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Xóa Đăng kí lớp học phần cho sinh viên thành công"))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & con)))
+            Assert.Equal(40, CInt(Connect.ExecuteScalar("SELECT Cho_trong FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & con)))
+        Finally
+            Remove(k)
+        End Try
+    End Sub
 End Class
