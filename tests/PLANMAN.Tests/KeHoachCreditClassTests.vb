@@ -559,4 +559,25 @@ Public Class KeHoachCreditClassTests
             DeletePlan(namHoc, p)
         End Try
     End Sub
+
+    ' A part moved up in the code rule's list goes just above the part that was above it, whatever STT the stored parts
+    ' carry (here 1005-1007, as parts deleted before them leave).
+    <Fact>
+    Public Sub QuyDinhKyHieu_MovesAPartUpOnePlace()
+        Dim ids = {"1005, N'Ky_hieu', N'Ký hiệu'", "1006, N'Gach_duoi', N'_'", "1007, N'Nam_hoc2', N'Năm học (2 chữ số cuối)'"}.Select(Function(v) NewId("INSERT INTO PLAN_QuyDinhKyHieuLopTinChi_TC (STT, Thanh_phan, Ten_thanh_phan) VALUES (" & v & ")")).ToArray()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_QuyDinhKyHieuLopTinChi()
+                frm.Show()
+                Dim v = frm.grvDanhSach
+                v.FocusedRowHandle = v.RowCount - 1
+                v.FocusedColumn = frm.GridColumn2
+                v.ShowEditor()
+                v.ActiveEditor.Controls.OfType(Of Button)().First().PerformClick()
+                Assert.EndsWith("Ký hiệuNăm học (2 chữ số cuối)_", frm.txtCongThuc.Text)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_QuyDinhKyHieuLopTinChi_TC WHERE ID IN (" & String.Join(",", ids) & ")")
+        End Try
+    End Sub
 End Class
