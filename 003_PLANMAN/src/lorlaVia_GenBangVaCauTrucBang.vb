@@ -133,7 +133,7 @@ Public Class lorlaVia_GenBangVaCauTrucBang
                         intMinNamHoc = intMinNamHoc - intNamHocBienDo
                         intMaxNamHoc = intMaxNamHoc + intNamHocBienDo
                     End If
-                    For i As Integer = intMinNamHoc To intMaxNamHoc - 1
+                    For i As Integer = intMinNamHoc To intMaxNamHoc
                         If dtNamHoc.Select(String.Format("Nam = {0}", i)).Length = 0 Then
                             Dim drNamHoc As DataRow = dtNamHoc.NewRow
                             drNamHoc("Nam") = i
