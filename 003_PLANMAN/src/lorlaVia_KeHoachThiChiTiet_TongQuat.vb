@@ -17,6 +17,7 @@ Public Class lorlaVia_KeHoachThiChiTiet_TongQuat
         Dim f As New lorlaVia_KeHoachThi_LapKeHoachChiTiet_HPTinChi()
         ' A semester must be selected first, because CInt throws on empty text.
         f.ShowDialog(CInt(Me.cmbHoc_ky.Text), Me.cmbNam_hoc.Text)
+        f.Dispose()
 
     End Sub
 
