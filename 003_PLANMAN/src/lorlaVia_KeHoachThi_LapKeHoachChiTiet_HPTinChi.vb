@@ -46,6 +46,7 @@ Public Class lorlaVia_KeHoachThi_LapKeHoachChiTiet_HPTinChi
     Private Sub cmdkeHoachThi_View_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdkeHoachThi_View.Click
         Dim frm As New lorlaVia_KeHoachThiChiTiet_TongQuat
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Private Sub lorlaVia_KeHoachThi_HocPhanTinCHi_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim mBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
