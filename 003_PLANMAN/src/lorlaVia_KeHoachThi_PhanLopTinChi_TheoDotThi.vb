@@ -66,6 +66,7 @@ Public Class lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi
             ' The dialog is modal, so this form waits until it is closed.
             Dim frm As New lorlaVia_KeHoachThi_ChonLopTinChi(mID_dot_thi)
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
 
         End Try
@@ -80,6 +81,7 @@ Public Class lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi
 
             Dim frm As New lorlaVia_KeHoachThi_ChonLopTinChi(mID_dot_thi)
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
 
         End Try
