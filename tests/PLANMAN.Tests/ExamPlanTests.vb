@@ -74,6 +74,30 @@ Public Class ExamPlanTests
         End Try
     End Sub
 
+    ' A round chosen, then a semester with no rounds: the button asks for a round instead of opening the round of the other semester.
+    <Fact>
+    Public Sub PhanLopTinChi_KeepsNoRoundOfTheSemesterLeft()
+        Dim year As Integer = Date.Today.Year + 3
+        Dim idDot = NewId("INSERT INTO PLAN_KeHoachThi_DotThi_Main (Dot_thi, Hoc_ky, Nam_hoc, Tu_ngay, Den_ngay) VALUES (4, 1, N'" & year & "-" & (year + 1) & "', '2030-01-05', '2030-01-19')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_KeHoachThi_PhanLopTinChi_TheoDotThi(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.cmbNam_hoc.SelectedValue = year
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbID_dot_thi.SelectedValue = idDot
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.cmdGanLopTinChi.PerformClick()
+                Assert.Equal("", frm.lblThoi_Gian_Thi.Text)
+                Assert.Contains(answer.Seen, Function(s) s.Contains("Bạn chọn đợt thi"))
+                Assert.DoesNotContain(answer.Seen, Function(s) s.StartsWith("Chọn lớp tín chỉ cho đợt thi"))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachThi_DotThi_Main WHERE ID_dot_thi = " & idDot)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TongHop_OpensTheDetailedExamPlan()
         Using frm As New lorlaVia_KeHoachThi_TongHop(), answer As New Dialogs()
