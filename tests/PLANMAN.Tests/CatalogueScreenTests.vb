@@ -223,6 +223,29 @@ Public Class CatalogueScreenTests
         End Try
     End Sub
 
+    ' The year after the last registration year (padding 1) gets its copy too.
+    <Fact>
+    Public Sub GenBangVaCauTrucBang_MakesTheCopyOfTheYearAfterTheLast()
+        Dim tables = Function() Connect.SelectTable("SELECT name FROM sys.tables").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0)).ToLower()).ToList()
+        Dim before = tables()
+        Dim ky = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'" & (Date.Today.Year + 4) & "-" & (Date.Today.Year + 5) & "', 1) SELECT @@IDENTITY"))
+        Dim last = CInt(Connect.ExecuteScalar("SELECT MAX(CONVERT(INT, LEFT(Nam_hoc, 4))) FROM dbo.PLAN_HocKyDangKy_TC"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GenBangVaCauTrucBang(), answer As New Dialogs()
+                frm.Show()
+                frm.btnTachCauTrucBang.PerformClick()
+                Assert.Empty(answer.Seen)
+            End Using
+            Assert.Contains("plan_montinchi_tc_" & CStr(last + 1).Substring(2, 2), tables())
+        Finally
+            For Each t In tables().Except(before)
+                Connect.Execute("DROP TABLE " & t)
+            Next
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DanhSachDotDangKy_LocksUnlocksAndBacksUpAPeriodsRegistrations_AndLogsTheLocks()
         Dim year As Integer = Date.Today.Year + 4
