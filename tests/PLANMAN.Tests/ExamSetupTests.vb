@@ -406,6 +406,43 @@ Public Class ExamSetupTests
                             "DELETE FROM dmThanhPhanThi WHERE ID_thanh_phan_thi IN (" & tp(0) & ", " & tp(1) & ")")
         End Try
     End Sub
+    ' Two subjects without credit classes (class 0): one subject's row ticked, the other's focused; both get the component.
+    <Fact>
+    Public Sub GanThanhPhanThi_GivesTheFocusedSubjectTheComponent_BesideATickedSubjectOfClass0()
+        Dim year As Integer = Date.Today.Year + 4
+        Assert.True(Program.SignIn("admin"))
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Lan_thi, ID_cb_tao) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', 1, N'" & CStr(mdlCommon.gobjUser.UserID) & "')")
+        Dim tp = NewId("INSERT INTO dmThanhPhanThi (Ten_thanh_phan) VALUES (N'TP Vấn đáp')")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ky_hieu, Ten_mon) VALUES (990131, N'TQ-A', N'Môn A'), (990132, N'TQ-B', N'Môn B')" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, ID_lop_tc, [Group], ID_thanh_phan_thi, ID_hinh_thuc, So_tin_chi) VALUES (" & dot & ", 990131, 0, 0, 0, 0, 3), (" & dot & ", 990132, 0, 0, 0, 0, 2)")
+        Dim parts = Function(mon As Integer) Connect.SelectTable("SELECT ID_thanh_phan_thi FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & " AND ID_mon = " & mon).Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray()
+        Try
+            Using d As New lorlaVia_GanThanhPhanThi(dot, 2, year & "-" & (year + 1))
+                d.Show()
+                For Each r As DataRow In CType(d.grcDanhSachMon.DataSource, DataTable).Rows
+                    r("Chon") = True
+                Next
+                d.grvDanhSachMon.FocusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle
+                d.grvDanhSachMon.FocusedRowHandle = 0
+                Dim v = d.grvDanhSach
+                Dim rowOf = Function(mon As Integer) Enumerable.Range(0, v.DataRowCount).First(Function(h) CInt(v.GetRowCellValue(h, "ID_mon")) = mon)
+                v.SetRowCellValue(rowOf(990131), "Chon", True)
+                v.FocusedRowHandle = rowOf(990132)
+                DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(v, d.GridColumn9), "",
+                    Sub(c As lorlaVia_TCT_ChonThanhPhanThi)
+                        For h As Integer = 0 To c.grvDanhSachThanhPhanThi.RowCount - 1
+                            If CInt(c.grvDanhSachThanhPhanThi.GetRowCellValue(h, "ID_thanh_phan_thi")) = tp Then c.grvDanhSachThanhPhanThi.SetRowCellValue(h, "Chon", True)
+                        Next
+                        c.btnLuu.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal({tp}, parts(990131))
+            Assert.Equal({tp}, parts(990132))
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon IN (990131, 990132)" & vbCrLf & "DELETE FROM dmThanhPhanThi WHERE ID_thanh_phan_thi = " & tp)
+        End Try
+    End Sub
     <Fact>
     Public Sub DotThiTheoKy_AddsAnExamVersion_NumbersTheTickedOne_AndDeletesIt()
         Dim year As Integer = Date.Today.Year + 4
