@@ -197,11 +197,12 @@ CREATE OR REPLACE VIEW tsql_is_columns AS
     CASE c.data_type WHEN 'integer' THEN 'int' WHEN 'character varying' THEN 'nvarchar' WHEN 'text' THEN 'nvarchar' WHEN 'boolean' THEN 'bit'
       WHEN 'timestamp without time zone' THEN 'datetime' WHEN 'double precision' THEN 'float' WHEN 'numeric' THEN 'decimal' ELSE c.data_type END AS data_type,
     CASE WHEN c.data_type = 'text' THEN -1 ELSE c.character_maximum_length END::int AS character_maximum_length,
-    c.is_nullable::text AS is_nullable, c.column_default::text AS column_default, c.ordinal_position::int AS ordinal_position
+    c.is_nullable::text AS is_nullable, c.column_default::text AS column_default, c.ordinal_position::int AS ordinal_position,
+    c.numeric_precision::int AS numeric_precision, c.numeric_scale::int AS numeric_scale
   FROM information_schema.columns c LEFT JOIN sqlserver_names nt ON nt.lname = c.table_name LEFT JOIN sqlserver_names nc ON nc.lname = c.column_name
   WHERE c.table_schema = 'public' AND c.table_name NOT LIKE 'sqlserver\_%';
 CREATE OR REPLACE VIEW tsql_sys_tables AS
   SELECT coalesce(n.name, c.relname)::text COLLATE ci AS name, c.oid::int AS object_id, 'U'::text AS type
   FROM pg_class c JOIN pg_namespace s ON s.oid = c.relnamespace LEFT JOIN sqlserver_names n ON n.lname = c.relname
   WHERE s.nspname = 'public' AND c.relkind = 'r' AND c.relname NOT LIKE 'sqlserver\_%';
-CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 11 $f$;
+CREATE OR REPLACE FUNCTION sqlserver_helpers_version() RETURNS int LANGUAGE sql AS $f$ SELECT 12 $f$;

@@ -13,7 +13,7 @@ Namespace SqlServerStandIn
     ''' <summary>Creates the helper functions once per database and process; keeps the column-name spellings.</summary>
     Public Module PgSetup
         Private ReadOnly _done As New HashSet(Of String)
-        Private Const HelpersVersion = 11
+        Private Const HelpersVersion = 12
         ''' <summary>lower-case name -> spelling of the schema (CREATE TABLE texts).</summary>
         Public ReadOnly Names As New Dictionary(Of String, String)
         ''' <summary>lower-case column name -> its PostgreSQL type, for the names that the schema's tables give one type.</summary>
@@ -341,6 +341,7 @@ Namespace SqlServerStandIn
                     If kw = "SET" AndAlso (prevKw = "DELETE" OrElse prevKw = "UPDATE") AndAlso o.Count > 1 AndAlso o(o.Count - 2).Is_("ON") Then cont = True
                     If kw = "IF" AndAlso prev.Is_("TABLE", "VIEW", "PROCEDURE", "PROC", "FUNCTION", "INDEX") Then cont = True
                     If kw = "ELSE" AndAlso caseD > 0 Then cont = True
+                    If kw = "ALTER" AndAlso first = "ALTER" AndAlso i + 1 < t.Count AndAlso t(i + 1).Is_("COLUMN") Then cont = True
                     If kw = "WITH" AndAlso i + 1 < t.Count AndAlso (t(i + 1).Text = "(" OrElse t(i + 1).Is_("TIES", "CHECK")) Then cont = True
                     If kw = "SET" AndAlso verb = "UPDATE" AndAlso Not seenSet Then cont = True : seenSet = True
                     If kw = "SELECT" Then
