@@ -489,6 +489,88 @@ Public Class ExamSetupTests
                             "DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & loptc & vbCrLf & "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & loptc)
         End Try
     End Sub
+    ' A unit's count of a shift lowered and the question answered No: the count stays as its slots are.
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_KeepsTheCountWhenLoweringItIsRefused()
+        Dim k = GanData()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = Program.SchoolCulture
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien(), answer As New Dialogs("No")
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = Date.Today.Year + 4
+                frm.luDot.EditValue = k(0)
+                Dim view = frm.grvDanhSach
+                Dim h = Enumerable.Range(0, view.RowCount).First(Function(r) CInt(view.GetRowCellValue(r, "ID_gan_cb")) > 0)
+                view.FocusedRowHandle = h
+                view.SetRowCellValue(h, "DK." & k(1), 3)
+                view.SetRowCellValue(h, "DK." & k(1), 1)
+            End Using
+            Dim unit = Connect.SelectTable("SELECT d.So_luong, (SELECT COUNT(*) FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet c WHERE c.ID_gan_du_kien = d.ID_gan_du_kien) FROM TCT_DotThi_CanBoCoiThiDuKienDonVi d WHERE d.ID_dv = " & k(1)).Rows(0)
+            Assert.Equal({3, 3}, {CInt(unit(0)), CInt(unit(1))})
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            RemoveGan(k)
+        End Try
+    End Sub
+
+    ' Quotas 3 and 1 (75 % and 25 %), and 2 + 2 invigilators in the shift: the Định mức row gives the units 3 and 1.
+    <Fact>
+    Public Sub GanCanBoCoiThiDuKien_GivesEachUnitItsShareOfAllInvigilators()
+        Dim k = GanData()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = Program.SchoolCulture
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_GanCanBoCoiThiDuKien(), answer As New Dialogs()
+                frm.Show()
+                frm.luHocKy.EditValue = 2
+                frm.luNamHoc.EditValue = Date.Today.Year + 4
+                frm.luDot.EditValue = k(0)
+                Dim view = frm.grvDanhSach
+                Dim rowOf = Function(id As Integer) Enumerable.Range(0, view.RowCount).First(Function(r) If(id > 0, CInt(view.GetRowCellValue(r, "ID_gan_cb")) > 0, CInt(view.GetRowCellValue(r, "ID_gan_cb")) = id))
+                For Each v In {({-1, k(1), 3}), ({-1, k(2), 1}), ({1, k(1), 2}), ({1, k(2), 2})}
+                    view.FocusedRowHandle = rowOf(v(0))
+                    view.SetRowCellValue(rowOf(v(0)), "DK." & v(1), v(2))
+                Next
+                frm.btnTai.PerformClick()
+                Dim norm = Enumerable.Range(0, view.RowCount).First(Function(r) Equals(view.GetRowCellValue(r, "Gio_bat_dau"), "Định mức"))
+                Assert.Equal({3.0, 1.0}, {CDbl(view.GetRowCellValue(norm, "DK." & k(1))), CDbl(view.GetRowCellValue(norm, "DK." & k(2)))})
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            RemoveGan(k)
+        End Try
+    End Sub
+
+    ''' <summary>A period with one room on one shift and two units; returns the period and the units.</summary>
+    Private Shared Function GanData() As Integer()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim dv1 = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ma_dv, Ten_dv, ID_dv_cha) VALUES (N'DV-M1', N'Đơn vị mức 1', 0)")
+        Dim dv2 = NewId("INSERT INTO HR_DM_DONVIQUANLY (Ma_dv, Ten_dv, ID_dv_cha) VALUES (N'DV-M2', N'Đơn vị mức 2', 0)")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (88, N'Ca mức')" & vbCrLf & "INSERT INTO dmGioThi (Tiet, Ca, Gio_bat_dau) VALUES (88, 88, N'8 giờ 00')" & vbCrLf &
+                        "INSERT INTO dmMonHoc (ID_mon, Ten_mon) VALUES (990181, N'Môn mức')" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", 990181, 1, 0)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi) VALUES (" & dot & ", N'990181', 1, 0)" & vbCrLf &
+                        "INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ngay_thi, Tu_tiet) VALUES (" & dot & ", N'990181', 1, 0, '" & year & "-12-10', 88)")
+        Return {dot, dv1, dv2}
+    End Function
+
+    Private Shared Sub RemoveGan(k As Integer())
+        Connect.Execute("DELETE FROM TCT_DotThi_CanBoCoiThiDuKienChiTiet WHERE ID_gan_du_kien IN (SELECT ID_gan_du_kien FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv IN (" & k(1) & ", " & k(2) & "))" & vbCrLf &
+                        "DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi WHERE ID_dv IN (" & k(1) & ", " & k(2) & ")" & vbCrLf &
+                        "DELETE FROM TCT_DotThi_CanBoCoiThiDuKienDonVi_DinhMuc WHERE ID_dot_thi = " & k(0) & vbCrLf &
+                        "DELETE FROM TCT_DotThi_CanBoCoiThiDuKien WHERE ID_dot_thi = " & k(0) & vbCrLf &
+                        "DELETE FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & k(0) & vbCrLf &
+                        "DELETE FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & k(0) & vbCrLf & "DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & k(0) & vbCrLf &
+                        "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & k(0) & vbCrLf & "DELETE FROM dmMonHoc WHERE ID_mon = 990181" & vbCrLf &
+                        "DELETE FROM dmGioThi WHERE Tiet = 88" & vbCrLf & "DELETE FROM dmCaHoc WHERE Ca = 88" & vbCrLf &
+                        "DELETE FROM HR_DM_DONVIQUANLY WHERE ID_dv IN (" & k(1) & ", " & k(2) & ")")
+    End Sub
+
     ' The template of the period's exam sessions, one column per unit, is exported; the numbers typed in it are imported.
     <Fact>
     Public Sub GanCanBoCoiThiDuKien_ExportsTheSessionsTemplate_AndImportsTheUnitsTypedCounts()
