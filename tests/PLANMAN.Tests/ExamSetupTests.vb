@@ -54,6 +54,31 @@ Public Class ExamSetupTests
         End Try
     End Sub
 
+    ' A subject whose catalogue gives no duration does not stop the load: the next subject still takes its 60 minutes.
+    <Fact>
+    Public Sub HinhThucThi_Mon_LoadsPastASubjectWithoutDefaultDuration()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim viet = NewId("INSERT INTO dmHinhThucThi (Ten_hinh_thuc, So_phut_thi) VALUES (N'Viết không phút', 90)")
+        Connect.Execute("INSERT INTO dmMonHoc (ID_mon, Ten_mon, Ky_hieu, ID_hinh_thuc_thi, So_phut_thi) VALUES (990023, N'Môn thi C', N'HT3', " & viet & ", NULL), (990024, N'Môn thi D', N'HT4', " & viet & ", 60)")
+        Dim dot = NewId("INSERT INTO TCT_DotThi (Hoc_ky, Nam_hoc, Ten_dot, Tu_ngay, Den_ngay) VALUES (2, N'" & year & "-" & (year + 1) & "', N'1', '" & year & "-12-01', '" & year & "-12-20')")
+        Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, ID_hinh_thuc, So_phut_thi) VALUES (" & dot & ", 990023, 0, 0, 0, 0), (" & dot & ", 990024, 0, 0, 0, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_HinhThucThi_Mon(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbNam_hoc.SelectedValue = year
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.luDot.EditValue = dot
+                Assert.Equal(2, frm.grvDanhSach.RowCount)
+            End Using
+            Assert.Equal(60, CInt(Connect.ExecuteScalar("SELECT So_phut_thi FROM TCT_DotThi_Mon WHERE ID_mon = 990024")))
+        Finally
+            Connect.Execute("DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & dot & vbCrLf & "DELETE FROM TCT_DotThi WHERE ID_dot_thi = " & dot & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon IN (990023, 990024)" & vbCrLf & "DELETE FROM dmHinhThucThi WHERE ID_hinh_thuc = " & viet)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub HinhThucThi_Mon_TakesTheSubjectsDefaultForm_AndSavesTheChosenOne()
         Dim year As Integer = Date.Today.Year + 4
