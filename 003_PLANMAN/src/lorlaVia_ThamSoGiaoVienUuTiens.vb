@@ -42,7 +42,7 @@ Public Class lorlaVia_ThamSoGiaoVienUuTiens
             End If
             grcDanhSach.DataSource = dt
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -67,7 +67,7 @@ Public Class lorlaVia_ThamSoGiaoVienUuTiens
                 Load
                 End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -84,19 +84,20 @@ Public Class lorlaVia_ThamSoGiaoVienUuTiens
             If Not IsNothing(dr("Tu_ngay")) Then If dr("Tu_ngay").ToString <> "" Then obj.Tu_ngay = dr("Tu_ngay")
             If Not IsNothing(dr("Den_ngay")) Then If dr("Den_ngay").ToString <> "" Then obj.Den_ngay = dr("Den_ngay")
             If Not IsNothing(dr("Json")) Then If dr("Json").ToString <> "" Then obj.liPham_vi = JsonConvert.DeserializeObject(Of List(Of ThamSoHocThuatThoiKhoaBieus.CapThuTiet))(dr("Json").ToString)
+            If Not IsNothing(dr("Ghi_chu")) And dr("ID") <> 0 Then If dr("Ghi_chu").ToString <> "" Then obj.Ghi_chu = dr("Ghi_chu").ToString
             Dim frm As New lorlaVia_XacDinhPhamVi(JsonConvert.SerializeObject(obj))
             frm.StartPosition = FormStartPosition.CenterScreen
             frm.ShowDialog()
             If frm.Tag Then
                 Dim mobjRe As ThamSoHocThuatThoiKhoaBieus.ThamSoPhamVi = JsonConvert.DeserializeObject(Of ThamSoHocThuatThoiKhoaBieus.ThamSoPhamVi)(frm.mobjRe)
-                ' Edit sends the row's own TT and ID_cb instead of a new number, so the row keeps
+                ' Edit sends the row's own TT and the form's ID_cb instead of a new number, so the row keeps
                 ' its place in the order.
-                Connect.ExecuteSP("ML_ThamSoGiaoVienUuTiens_Insert", New SqlClient.SqlParameter() {New SqlClient.SqlParameter("@TT", dr("TT")), New SqlClient.SqlParameter("@ID_cb", dr("ID_cb")), New SqlClient.SqlParameter("@isGiai_doan", mobjRe.isGiai_doan), New SqlClient.SqlParameter("@Tu_ngay", mobjRe.Tu_ngay), New SqlClient.SqlParameter("@Den_ngay", mobjRe.Den_ngay), New SqlClient.SqlParameter("@Json", JsonConvert.SerializeObject(mobjRe.liPham_vi)), New SqlClient.SqlParameter("@Ghi_chu", mobjRe.Ghi_chu)})
+                Connect.ExecuteSP("ML_ThamSoGiaoVienUuTiens_Insert", New SqlClient.SqlParameter() {New SqlClient.SqlParameter("@TT", dr("TT")), New SqlClient.SqlParameter("@ID_cb", mID_cb), New SqlClient.SqlParameter("@isGiai_doan", mobjRe.isGiai_doan), New SqlClient.SqlParameter("@Tu_ngay", mobjRe.Tu_ngay), New SqlClient.SqlParameter("@Den_ngay", mobjRe.Den_ngay), New SqlClient.SqlParameter("@Json", JsonConvert.SerializeObject(mobjRe.liPham_vi)), New SqlClient.SqlParameter("@Ghi_chu", mobjRe.Ghi_chu)})
                 Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Load
                 End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -110,7 +111,7 @@ Public Class lorlaVia_ThamSoGiaoVienUuTiens
                 Load
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
