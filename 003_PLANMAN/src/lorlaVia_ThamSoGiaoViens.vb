@@ -15,18 +15,18 @@ Public Class lorlaVia_ThamSoGiaoViens
 
     Private Sub Load()
         Try
-            Dim _table As DataTable = Connect.SelectTable("SELECT CONVERT(BIT,0), a.ID_cb, a.ID_bm, a.Ma_cb, a.Ho_ten, a.Ngay_sinh, c.Bo_mon, b.Ten_khoa, " & vbCrLf &
+            Dim _table As DataTable = Connect.SelectTable("SELECT CONVERT(BIT,0) AS Chon, a.ID_cb, a.ID_bm, a.Ma_cb, a.Ho_ten, a.Ngay_sinh, c.Bo_mon, b.Ten_khoa, " & vbCrLf &
 "IIF(EXISTS(SELECT * FROM dbo.ML_ThamSoGiaoVienBans WHERE ID_cb = a.ID_cb), CONVERT(BIT,1), CONVERT(BIT,0)) AS isPham_vi_ban, " & vbCrLf &
 "IIF(EXISTS(SELECT * FROM dbo.ML_ThamSoGiaoVienUuTiens WHERE ID_cb = a.ID_cb), CONVERT(BIT,1), CONVERT(BIT,0)) AS isPham_vi_uu_tien, " & vbCrLf &
 "IIF(EXISTS(SELECT * FROM dbo.ML_ThamSoGiaoVienThongKes WHERE ID_cb = a.ID_cb), CONVERT(BIT,1), CONVERT(BIT,0)) AS isThong_ke, " & vbCrLf &
-"IIF(EXISTS(SELECT * FROM dbo.PLAN_GiaoVienMonDay WHERE ID_cb = a.ID_cb), CONVERT(BIT,1), CONVERT(BIT,0)) AS isPham_vi_mon, " & vbCrLf &
+"IIF(EXISTS(SELECT * FROM dbo.PLAN_GiaoVienMonDay WHERE ID_cb = a.ID_cb AND isDelete = 0), CONVERT(BIT,1), CONVERT(BIT,0)) AS isPham_vi_mon, " & vbCrLf &
 "IIF(EXISTS(SELECT * FROM dbo.ML_ThamSoGiaoVienPhong WHERE ID_cb = a.ID_cb), CONVERT(BIT,1), CONVERT(BIT,0)) AS isPham_vi_phong " & vbCrLf &
 "FROM dbo.PLAN_GiaoVien a LEFT JOIN " & vbCrLf &
 "dbo.dmKhoa b ON a.ID_khoa = b.ID_khoa LEFT JOIN " & vbCrLf &
 "dbo.dmBoMon c ON c.ID_bm = a.ID_bm", False, CType(300, CacheConnect.CacheExpiryTime))
             grcDanhSachGiaoVien.DataSource = _table
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -34,11 +34,11 @@ Public Class lorlaVia_ThamSoGiaoViens
         Try
             Dim _drv As DataRow = grvDanhSachGiaoVien.GetFocusedDataRow
             Dim _dtChons As DataTable = GetChonGirdView(grvDanhSachGiaoVien)
-            If IsNothing(_drv) Or _dtChons.Rows.Count = 0 Then Exit Sub
+            If IsNothing(_drv) Then Exit Sub
             Dim _dt As DataTable = Connect.SelectTable("SELECT * FROM ML_ThamSoGiaoVienBans WHERE ID_cb = '" & _drv("ID_cb") & "'", False, CType(300, CacheConnect.CacheExpiryTime))
             If _dt.Rows.Count = 0 Or _dtChons.Rows.Count > 0 Then
                 Dim _ThamSoPhamVi As New ThamSoHocThuatThoiKhoaBieus.ThamSoPhamVi
-                Dim _frm As New lorlaVia_XacDinhPhamVi(JsonConvert.SerializeObject(_ThamSoPhamVi))
+                Using _frm As New lorlaVia_XacDinhPhamVi(JsonConvert.SerializeObject(_ThamSoPhamVi))
                 _frm.StartPosition = FormStartPosition.CenterScreen
                 _frm.ShowDialog()
                 If _frm.Tag Then
@@ -65,13 +65,14 @@ Public Class lorlaVia_ThamSoGiaoViens
                     End If
                     Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End If
+                End Using
             Else
                 Dim _frm As New lorlaVia_ThamSoGiaoVienBans(_drv("ID_cb"))
                 _frm.StartPosition = FormStartPosition.CenterScreen
                 _frm.ShowDialog()
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -79,7 +80,7 @@ Public Class lorlaVia_ThamSoGiaoViens
         Try
             Dim _drv As DataRow = grvDanhSachGiaoVien.GetFocusedDataRow
             Dim _dtChons As DataTable = GetChonGirdView(grvDanhSachGiaoVien)
-            If IsNothing(_drv) Or _dtChons.Rows.Count = 0 Then Exit Sub
+            If IsNothing(_drv) Then Exit Sub
             Dim _dt As DataTable = Connect.SelectTable("SELECT * FROM ML_ThamSoGiaoVienUuTiens WHERE ID_cb = '" & _drv("ID_cb") & "'", False, CType(300, CacheConnect.CacheExpiryTime))
             If _dt.Rows.Count = 0 Or _dtChons.Rows.Count > 0 Then
                 Dim _ThamSoPhamVi As New ThamSoHocThuatThoiKhoaBieus.ThamSoPhamVi
@@ -133,7 +134,7 @@ Public Class lorlaVia_ThamSoGiaoViens
             ThongKes.ThongKeGiaoVien()
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -217,7 +218,8 @@ Public Class lorlaVia_ThamSoGiaoViens
 "END", _drv("ID_cb"), _ID_mon_chon(n), _drv("ID_bm")))
                             End If
                         Catch ex As Exception
-
+                            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
+                            Exit Sub
                         End Try
                     Next
                 End If
@@ -273,7 +275,8 @@ Public Class lorlaVia_ThamSoGiaoViens
                                 Connect.Execute("IF NOT EXISTS(SELECT * FROM dbo.ML_ThamSoGiaoVienPhong WHERE ID_cb = '" & _drv("ID_cb") & "' AND ID_phong = " & _ID_phong_chon(n) & " ) " & vbCrLf & "BEGIN " & vbCrLf & "    INSERT INTO ML_ThamSoGiaoVienPhong(ID_cb,ID_phong,Ghi_chu) VALUES('" & _drv("ID_cb") & "'," & _ID_phong_chon(n) & ", N'') " & vbCrLf & "END")
                             End If
                         Catch ex As Exception
-
+                            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
+                            Exit Sub
                         End Try
                     Next
                 End If
