@@ -28,7 +28,7 @@ Public Class lorlaVia_ThamSoKhacs
             Next
             MessageBox.Show("Cập nhật thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-
+            MessageBox.Show("Cập nhật thất bại: " & ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
