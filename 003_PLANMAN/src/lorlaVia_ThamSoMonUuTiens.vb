@@ -43,7 +43,7 @@ Public Class lorlaVia_ThamSoMonUuTiens
 
             grcDanhSach.DataSource = dt
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -82,7 +82,7 @@ Public Class lorlaVia_ThamSoMonUuTiens
                 Load()
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -130,7 +130,7 @@ Public Class lorlaVia_ThamSoMonUuTiens
                 Load()
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -144,7 +144,7 @@ Public Class lorlaVia_ThamSoMonUuTiens
                 Load()
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
