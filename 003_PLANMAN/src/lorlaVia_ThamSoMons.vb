@@ -16,7 +16,7 @@ IIF(EXISTS(SELECT * FROM dbo.ML_ThamSoMonThongKes WHERE ID_mon = a.ID_mon), CONV
 FROM dbo.dmMonHoc a", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             grcDanhSachMon.DataSource = dt
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -61,7 +61,7 @@ FROM dbo.dmMonHoc a", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -79,7 +79,7 @@ FROM dbo.dmMonHoc a", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             ' liệu".
             Call ThongKes.ThongKeMonHoc()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
