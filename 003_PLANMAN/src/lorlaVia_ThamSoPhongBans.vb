@@ -38,6 +38,7 @@ Public Class lorlaVia_ThamSoPhongBans
             End If
             grcDanhSach.DataSource = dt
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub btnThem_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles btnThem.ButtonClick
@@ -71,6 +72,7 @@ Public Class lorlaVia_ThamSoPhongBans
                 Load()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub btnSua_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles btnSua.ButtonClick
@@ -113,6 +115,7 @@ Public Class lorlaVia_ThamSoPhongBans
                 Load()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -127,6 +130,7 @@ Public Class lorlaVia_ThamSoPhongBans
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
