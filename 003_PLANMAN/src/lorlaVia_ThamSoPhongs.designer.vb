@@ -195,6 +195,7 @@ Partial Class lorlaVia_ThamSoPhongs
         Me.isPham_vi_mon.FieldName = "isPham_vi_mon"
         Me.isPham_vi_mon.Name = "isPham_vi_mon"
         Me.isPham_vi_mon.OptionsColumn.FixedWidth = True
+        Me.isPham_vi_mon.OptionsColumn.ReadOnly = True
         Me.isPham_vi_mon.Visible = True
         '
         'GridColumn5
