@@ -73,6 +73,7 @@ ORDER BY a.ID_co_so, c.Ten_nha, d.Ten_tang, a.So_phong", False, CacheConnect.Cac
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -90,6 +91,7 @@ ORDER BY a.ID_co_so, c.Ten_nha, d.Ten_tang, a.So_phong", False, CacheConnect.Cac
 
             ThongKes.ThongKePhongHoc()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
@@ -158,7 +160,7 @@ ORDER BY a.ID_co_so, c.Ten_nha, d.Ten_tang, a.So_phong", False, CacheConnect.Cac
                                             "BEGIN " & vbCrLf &
                                             "    INSERT INTO ML_ThamSoPhongHocMonHoc(ID_phong,ID_mon,Ghi_chu) VALUES(" & dr("ID_phong") & "," & CLng(ID_mons(i)) & ",N'') " & vbCrLf &
                                             "END")
-                        Catch ex As Exception
+                        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
 
                         End Try
                     Next
@@ -168,6 +170,7 @@ ORDER BY a.ID_co_so, c.Ten_nha, d.Ten_tang, a.So_phong", False, CacheConnect.Cac
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
