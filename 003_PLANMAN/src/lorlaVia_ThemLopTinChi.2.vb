@@ -38,8 +38,8 @@ Partial Public Class lorlaVia_ThemLopTinChi
     Private Sub lorlaVia_ThemLopTinChi_Load(sender As Object, e As EventArgs) Handles Me.Load
         Tag = False
 
-        luMonHoc.Properties.ValueMember = "Ten_mon"
-        luMonHoc.Properties.DisplayMember = "ID_mon"
+        luMonHoc.Properties.ValueMember = "ID_mon"
+        luMonHoc.Properties.DisplayMember = "Ten_mon"
         AddHandler luMonHoc.CustomDisplayText, AddressOf grvDanhSachMon_CustomColumnDisplayText
         luMonHoc.Properties.PopulateViewColumns()
 
@@ -353,10 +353,10 @@ Partial Public Class lorlaVia_ThemLopTinChi
                     ' Theory plus practice periods, for example 30 + 15 = 45. A null in either
                     ' column throws, and the error is shown by the handler below.
                     dr("Tong_tiet") = dr2(0)("Ly_thuyet") + dr2(0)("Thuc_hanh")
-                    ' One-based position of the subject in the checked list. For example, the
-                    ' third checked ID gets 3. Rows kept from an earlier load keep the number they
+                    ' One more than the highest number already in the list, so the first row of
+                    ' an empty list gets 1. Rows kept from an earlier load keep the number they
                     ' were given then.
-                    dr("ID_lop_tc") = i + 1
+                    dr("ID_lop_tc") = If(IsDBNull(dt.Compute("MAX(ID_lop_tc)", "")), 1, CInt(dt.Compute("MAX(ID_lop_tc)", "")) + 1)
                     dr("ID_lop_tc_insert") = 0
                     dr("ID_lop_lt") = 0
                     dr("ID_lop_lt_insert") = 0
