@@ -173,7 +173,7 @@ Partial Public Class lorlaVia_ThemLopTinChi
             ' Only the major list is rebuilt here. The course list keeps its items.
             If IsNumeric(luID_he.EditValue) Then sSQL &= " AND b.ID_he = " & luID_he.EditValue
             If IsNumeric(luID_khoa.EditValue) Then sSQL &= " AND b.ID_khoa = " & luID_khoa.EditValue
-            If IsNumeric(luID_chuyen_nganh.EditValue) Then sSQL &= " AND b.ID_chuyen_nganh = " & luID_chuyen_nganh.EditValue
+            If IsNumeric(luKhoa_hoc.EditValue) Then sSQL &= " AND b.Khoa_hoc = " & luKhoa_hoc.EditValue
 
             Dim dtChuyenNganh As DataTable = Connect.SelectTable(sSQL, False, CacheConnect.CacheExpiryTime.FiveMinutes)
             Dim lstCNColumn As New List(Of LookUpColumn_Info)(New LookUpColumn_Info() {
