@@ -16,10 +16,10 @@ Partial Public Class lorlaVia_ThemLopTinChi
             If mLoad And e.Column.FieldName = "Ten_lop_hp" Then
                 Dim newName = CType(grvDanhSachLopSuKien.GetRowCellValue(e.RowHandle, "Ten_lop_hp"), String)
                 Dim svTable = CType(grvDanhSachLopSuKien.DataSource, DataView).ToTable
-                ' The distinct (ID_lop_tc, ID_mon) pairs give one row per section, so
-                ' rowsMon.Length counts the sections of this course, including the one being
-                ' renamed.
-                Dim monTable = svTable.DefaultView.ToTable(True, "ID_lop_tc", "ID_mon")
+                ' The distinct (ID_lop_tc, ID_mon, ID_lop_lt) rows give one row per section or
+                ' group. Groups are left out below, so rowsMon.Length counts the sections of this
+                ' course, including the one being renamed.
+                Dim monTable = svTable.DefaultView.ToTable(True, "ID_lop_tc", "ID_mon", "ID_lop_lt")
                 Dim Lop_tcID = CType(grvDanhSachLopSuKien.GetFocusedDataRow("ID_lop_tc"), Integer)
                 Dim ID_mon = CType(grvDanhSachLopSuKien.GetFocusedDataRow("ID_mon"), Integer)
                 For i = 0 To svTable.Rows.Count - 1
@@ -29,7 +29,7 @@ Partial Public Class lorlaVia_ThemLopTinChi
                         svTable.Rows(i)("Ten_lop_hp") = newName
                     End If
                 Next
-                Dim rowsMon = monTable.Select("ID_mon = " & ID_mon)
+                Dim rowsMon = monTable.Select("ID_mon = " & ID_mon & " AND ISNULL(ID_lop_lt, 0) = 0")
                 If rowsMon.Length > 1 Then
                     If MessageBox.Show(String.Format("Bạn đang đổi tên lớp hp. Gợi ý bạn, có {0} lớp môn học này trong đợt, bạn có muốn đổi tên luôn không ?", rowsMon.Length), "Giợi ý", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                         For i = 0 To rowsMon.Length - 1
@@ -93,6 +93,7 @@ Partial Public Class lorlaVia_ThemLopTinChi
                 TinhTongTiet(Lop_Tc_ID)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
         End Try
     End Sub
@@ -178,6 +179,7 @@ Partial Public Class lorlaVia_ThemLopTinChi
             svTable.DefaultView.Sort = "ID_lop_tc,ID"
             Me.grcDanhSachLopSuKien.DataSource = svTable.DefaultView.ToTable
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub grvDanhSachLopSuKien_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles grvDanhSachLopSuKien.FocusedRowChanged
