@@ -40,6 +40,7 @@ Partial Public Class lorlaVia_ThemLopTinChi
                     ' The drop point is in screen coordinates. It is converted to client
                     ' coordinates so the hit test finds the row and column under the cursor.
                     Dim info As GridHitInfo = grvDanhSachLopSuKien.CalcHitInfo(gridControl.PointToClient(New Point(e.X, e.Y)))
+                    If info.Column Is Nothing Then Exit Sub
                     If tableDragSource.Table.Columns.Contains("ID_cb") Then
                         Dim id_gv As String = tableDragSource("ID_cb").ToString
                         Dim ho_ten As String = tableDragSource("Ho_ten")
@@ -140,11 +141,11 @@ Partial Public Class lorlaVia_ThemLopTinChi
             SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
             SplashScreenManager.Default.SetWaitFormDescription("Xử lý dữ liệu...")
             Dim dtMonInStom As DataTable = Connect.SelectTable($"SELECT ID_mon_tc, ID_mon, So_tin_chi, Ly_thuyet, Thuc_hanh, ID_co_so_dao_tao FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = {_Ky_dang_ky}", False, CacheConnect.CacheExpiryTime.FiveMinutes)
-            ' Only non-cancelled classes with ID_lop_lt = 0 are loaded as candidates for reuse.
+            ' Only non-cancelled classes are loaded as candidates for reuse.
             Dim dtlopTcInStom As DataTable = Connect.SelectTable($"SELECT a.ID_lop_tc, a.STT_lop, a.Ten_lop_hp , b.ID_mon_tc 
 FROM PLAN_LopTinChi_TC a JOIN 
 PLAN_MonTinChi_TC b ON b.ID_mon_tc = a.ID_mon_tc 
-WHERE a.Huy_lop = 0 AND b.Ky_dang_ky = {_Ky_dang_ky} AND a.ID_lop_lt = 0", False, CacheConnect.CacheExpiryTime.FiveMinutes)
+WHERE a.Huy_lop = 0 AND b.Ky_dang_ky = {_Ky_dang_ky}", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             ' Distinct over subject, credits and the theory/practice split gives one course
             ' offering per combination.
             Dim dtCopyMonDistinct As DataTable = dtLopTc.DefaultView.ToTable(True, "ID_mon", "Ky_hieu", "So_tin_chi", "Ly_thuyet", "Thuc_hanh")
@@ -276,8 +277,11 @@ WHERE a.Huy_lop = 0 AND b.Ky_dang_ky = {_Ky_dang_ky} AND a.ID_lop_lt = 0", False
                         End If
 
                         ' One timetable event is written per session row, each with its own
-                        ' weekday, period, lecturer, room and weeks.
+                        ' weekday, period, lecturer, room and weeks. A reused class gets only the
+                        ' sessions it does not hold yet.
+                        Dim dtSkInStom As DataTable = If(drLopTcInStoms.Length = 0, Nothing, Connect.SelectTable("SELECT Thu, Tiet, Tu_tuan, Den_tuan FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = @ID_lop_tc", New SqlClient.SqlParameter() {New SqlClient.SqlParameter("@ID_lop_tc", objLopTc.ID_lop_tc)}))
                         For Each dr As DataRow In drLopTcsRefer
+                            If dtSkInStom IsNot Nothing AndAlso dtSkInStom.Select($"Thu = {dr("Thu")} AND Tiet = {dr("Tiet")} AND Tu_tuan = {dr("Tu_tuan")} AND Den_tuan = {dr("Den_tuan")}").Length > 0 Then Continue For
                             Dim objlichhoc As New Su_kienModel
                             objlichhoc.ID_lop_tc = objLopTc.ID_lop_tc
                             objlichhoc.ID_phong = dr("ID_phong")
