@@ -756,6 +756,7 @@ Partial Class lorlaVia_ThemLopTinChi
         '
         Me.BandedGridColumn8.Caption = "Đến ngày"
         Me.BandedGridColumn8.DisplayFormat.FormatString = "dd/MM/yyyy"
+        Me.BandedGridColumn8.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.BandedGridColumn8.FieldName = "Den_ngay"
         Me.BandedGridColumn8.Name = "BandedGridColumn8"
         Me.BandedGridColumn8.OptionsColumn.AllowEdit = False
