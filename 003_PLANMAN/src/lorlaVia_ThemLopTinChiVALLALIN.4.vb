@@ -139,9 +139,10 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                     dr("Tich_hop") = drTMs(0)("Tich_hop")
                     dr("Kiem_tra") = drTMs(0)("Kiem_tra")
                     dr("Tong_tiet") = GetTongTietTheoThanhPhan(drTMs(0), mdtThietLapTongTiet)
-                    ' The class id is the subject's position in the selection plus one, so on a
-                    ' first load each subject starts as its own class.
-                    dr("ID_lop_tc") = v + 1
+                    ' The class id is one past the highest class id already in the table, so
+                    ' each subject starts as its own class.
+                    Dim maxLop = dt.Compute("MAX(ID_lop_tc)", "")
+                    dr("ID_lop_tc") = If(IsDBNull(maxLop), 0, CInt(maxLop)) + 1
                     dr("ID_lop_tc_insert") = 0
                     dr("ID_lop_lt") = 0
                     dr("ID_lop_lt_insert") = 0
@@ -327,22 +328,28 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                 DotHoc = CInt(luKhoa_hoc.EditValue)
             End If
 
+            Dim soLop As Integer = drm.Length + 1
+            Dim drsMon = dt.Select("ID_mon = " & grvDanhSachLopSuKien.GetFocusedDataRow("ID_mon"))
+            Do While drsMon.Any(Function(r) r("Ten_lop_hp").ToString = If(gMa_truong = "BELTAREX", grvDanhSachLopSuKien.GetFocusedDataRow("Ten_mon").ToString, grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu").ToString & " ") & soLop.ToString("d2"))
+                soLop += 1
+            Loop
+
             For i = 0 To drs.Length - 1
                 Dim dr = dt.NewRow
                 dr.ItemArray = drs(i).ItemArray
                 dr("ID_lop_tc") = getMaxFilter(dtID_lop_tc, "ID_lop_tc") + 1
                 If gMa_truong = "BELTAREX" Then
                     If DotHoc = 0 Then
-                        ' The new class number is that count plus one; a subject with 2 classes
-                        ' gets suffix "03".
-                        dr("Ky_hieu_lop_tc") = grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu") & _KyCode & "00" & (drm.Length + 1).ToString("d2")
+                        ' The new class number starts at that count plus one and moves past any
+                        ' number a class of this subject already uses.
+                        dr("Ky_hieu_lop_tc") = grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu") & _KyCode & "00" & soLop.ToString("d2")
                     Else
-                        dr("Ky_hieu_lop_tc") = grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu") & _KyCode & (CInt(DotHoc.ToString.Substring(DotHoc.ToString.Length - 2, 2))).ToString("d2") & (drm.Length + 1).ToString("d2")
+                        dr("Ky_hieu_lop_tc") = grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu") & _KyCode & (CInt(DotHoc.ToString.Substring(DotHoc.ToString.Length - 2, 2))).ToString("d2") & soLop.ToString("d2")
                     End If
-                    dr("Ten_lop_hp") = grvDanhSachLopSuKien.GetFocusedDataRow("Ten_mon") & (drm.Length + 1).ToString("d2")
+                    dr("Ten_lop_hp") = grvDanhSachLopSuKien.GetFocusedDataRow("Ten_mon") & soLop.ToString("d2")
                 Else
                     dr("Ky_hieu_lop_tc") = grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu")
-                    dr("Ten_lop_hp") = grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu") & " " & (drm.Length + 1).ToString("d2")
+                    dr("Ten_lop_hp") = grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu") & " " & soLop.ToString("d2")
                 End If
                 dt.Rows.Add(dr)
             Next
@@ -428,6 +435,8 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
     Private Sub luID_khoa_EditValueChanged(sender As Object, e As EventArgs) Handles luID_khoa.EditValueChanged
         If mLoad And IsNumeric(luID_khoa.EditValue) = True Then
             mLoad = False
+            ' A major picked under the previous faculty does not narrow the new lists.
+            luID_chuyen_nganh.EditValue = Nothing
 
             Dim sSQL As String
             ' WHERE 1=1 lets each optional filter below start with And.
