@@ -260,6 +260,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                     If dr("ID_lop_tc") = currentID_lop_tc Or dr("ID_lop_lt") = currentID_lop_tc Then
                         dr("So_tin_chi") = tin_chi
                         dr("Ly_thuyet") = ly_thuyet
+                        dr("Thuc_hanh") = thuc_hanh
                         dr("Bai_tap") = bai_tap
                         dr("Bai_tap_lon") = bai_tap_lon
                         dr("Thuc_tap") = thuc_tap
