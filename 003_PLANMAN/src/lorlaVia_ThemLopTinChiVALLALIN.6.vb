@@ -121,6 +121,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
 
 
         Catch ex As Exception
+            Thongbao(ex.Message, vbOKOnly + vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
