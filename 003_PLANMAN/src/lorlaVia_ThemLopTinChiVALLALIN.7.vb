@@ -101,11 +101,12 @@ WHERE a.Huy_lop = 0 And b.Ky_dang_ky = " & _Ky_dang_ky & " And a.ID_lop_lt = 0",
                     '----------- add du lieu ------------------
                     Try
                         ' The NOT EXISTS check stops a repeated save from adding a second
-                        ' identical scope row. A failure here is swallowed, and the classes are
-                        ' still created.
+                        ' identical scope row. A failure here stops the save and is reported to
+                        ' the user.
                         Connect.Execute("IF NOT EXISTS(SELECT * FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & ID_mon_tc & " AND ID_he = " & ID_he & " AND ID_khoa = " & ID_khoa & " AND Khoa_hoc = " & Khoa_hoc & " AND ID_nganh = " & ID_nganh & " AND ID_chuyen_nganh = " & ID_chuyen_nganh & ") BEGIN " &
                                 "    INSERT INTO PLAN_PhamViDangKy_TC(ID_mon_tc, ID_he,ID_khoa,Khoa_hoc,ID_nganh,ID_chuyen_nganh) VALUES (" & ID_mon_tc & ", " & ID_he & "," & ID_khoa & "," & Khoa_hoc & "," & ID_nganh & "," & ID_chuyen_nganh & ") END")
                     Catch ex As Exception
+                        Throw
                     End Try
                 End With
 
