@@ -298,9 +298,8 @@ ORDER BY b.Tuan_thu", _Hoc_ky, Replace(_Nam_hoc, "'", "''")), False, 300)
 										' Built from the subject code, _KyCode, the last two
 										' digits of Khoa_hoc and the class position. With Khoa_hoc
 										' 15 and the third class, the code ends in "1503".
-										' Khoa_hoc needs at least two digits, or Substring throws
-										' and the outer Catch stops the whole load.
-										Dim Ky_hieu_lop_tc As String = drMon("Ky_hieu") & _KyCode & CInt(drLop("Khoa_hoc").ToString.Substring(drLop("Khoa_hoc").ToString.Length - 2, 2)).ToString("d2") & (j + 1).ToString("d2")
+										' A single-digit Khoa_hoc is padded to two digits.
+										Dim Ky_hieu_lop_tc As String = drMon("Ky_hieu") & _KyCode & CInt(Microsoft.VisualBasic.Strings.Right(drLop("Khoa_hoc").ToString, 2)).ToString("d2") & (j + 1).ToString("d2")
 										Dim dr2() = dt.Select("Ky_hieu_lop_tc = '" & Ky_hieu_lop_tc & "'")
 										If dr2.Length = 0 Then
 											dr1("Ky_hieu_lop_tc") = Ky_hieu_lop_tc
@@ -310,7 +309,7 @@ ORDER BY b.Tuan_thu", _Hoc_ky, Replace(_Nam_hoc, "'", "''")), False, 300)
 											' whose code contains the same prefix and uses count+1
 											' as the suffix. Two existing rows give "03".
 											Dim dr3() = dt.Select("Ky_hieu_lop_tc LIKE '%" & Ky_hieu_lop_tc.Substring(0, Ky_hieu_lop_tc.Length - 2) & "%'")
-											dr1("Ky_hieu_lop_tc") = drMon("Ky_hieu") & _KyCode & CInt(drLop("Khoa_hoc").ToString.Substring(drLop("Khoa_hoc").ToString.Length - 2, 2)).ToString("d2") & (dr3.Length + 1).ToString("d2")
+											dr1("Ky_hieu_lop_tc") = drMon("Ky_hieu") & _KyCode & CInt(Microsoft.VisualBasic.Strings.Right(drLop("Khoa_hoc").ToString, 2)).ToString("d2") & (dr3.Length + 1).ToString("d2")
 											dr1("Ten_lop_hp") = drMon("Ten_mon") & "-" & (dr3.Length + 1).ToString("d2")
 										End If
 									ElseIf {"SOLVIVAN", "DRAVEDOR", "BRILERIX", "ZALTERIA"}.Contains(gMa_truong.ToUpper) Then
@@ -334,14 +333,14 @@ ORDER BY b.Tuan_thu", _Hoc_ky, Replace(_Nam_hoc, "'", "''")), False, 300)
 									End If
 									dr1("ID") = 1
 									dr1("Sk") = "#" & p
-									' Missing dates make CDate fail on an empty string. The week,
-									' year and period fields then fall back to 0 and the dates
-									' stay null.
+									' A missing date stays null and the other fields are still
+									' copied. If a value cannot be converted, the week, year and
+									' period fields fall back to 0.
 									Try
 										dr1("Tu_tuan") = drNhip("Tu_tuan")
 										dr1("Den_tuan") = drNhip("Den_tuan")
-										dr1("Tu_ngay") = CDate(drNhip("Tu_ngay").ToString)
-										dr1("Den_ngay") = CDate(drNhip("Den_ngay").ToString)
+										If Not IsDBNull(drNhip("Tu_ngay")) Then dr1("Tu_ngay") = CDate(drNhip("Tu_ngay").ToString)
+										If Not IsDBNull(drNhip("Den_ngay")) Then dr1("Den_ngay") = CDate(drNhip("Den_ngay").ToString)
 										dr1("Tu_nam") = drNhip("Tu_nam")
 										dr1("Den_nam") = drNhip("Den_nam")
 										' Sums the weeks of every week range for this class, not
