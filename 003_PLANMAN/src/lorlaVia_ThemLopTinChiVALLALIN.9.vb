@@ -40,7 +40,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                     Dim TuanDau As Integer = rowImport("TuanDau")
                     Dim MaHP As String = rowImport("MaHP")
                     ' Rows whose subject code is not in dmMonHoc are skipped without notice.
-                    Dim dr_HP As DataRow() = dtMon.Select("Ky_hieu = '" & MaHP & "'")
+                    Dim dr_HP As DataRow() = dtMon.Select("Ky_hieu = '" & MaHP.Replace("'", "''") & "'")
                     If dr_HP.Length = 0 Then
                         Continue For
                     End If
@@ -66,7 +66,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
 
                     ' An empty group (NhomTKB) is compared as "0", and STT_lop is compared as text
                     ' so a numeric column matches the string.
-                    Dim dr_LopTC As DataRow() = dtLopTC.Select("ID_mon = '" & ID_mon & "' AND So_tin_chi = '" & So_tin_chi & "' AND Ten_lop_hp = '" & rowImport("TenLopHP") & "' AND Convert(STT_lop, 'System.String') = '" & IIf(String.IsNullOrEmpty(rowImport("NhomTKB").ToString), 0, rowImport("NhomTKB").ToString) & "'")
+                    Dim dr_LopTC As DataRow() = dtLopTC.Select("ID_mon = '" & ID_mon & "' AND So_tin_chi = '" & So_tin_chi & "' AND Ten_lop_hp = '" & rowImport("TenLopHP").ToString.Replace("'", "''") & "' AND Convert(STT_lop, 'System.String') = '" & IIf(String.IsNullOrEmpty(rowImport("NhomTKB").ToString), 0, rowImport("NhomTKB").ToString) & "'")
                     Dim ID_lop_tc As Integer = 0
                     Dim lopTinChi As New ESSLopTinChi
                     If dr_LopTC.Length = 0 Then
@@ -92,8 +92,12 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                                     If CInt(Series(series_index).Split("-")(0)) < tu_tuan Then tu_tuan = Series(series_index).Split("-")(0)
                                     If CInt(Series(series_index).Split("-")(1)) > den_tuan Then den_tuan = Series(series_index).Split("-")(1)
                                 Else
-                                    tu_tuan = Series(series_index).Split("-")(0)
-                                    den_tuan = Series(series_index).Split("-")(0)
+                                    If series_index = 0 Then
+                                        tu_tuan = Series(series_index).Split("-")(0)
+                                        den_tuan = Series(series_index).Split("-")(0)
+                                    End If
+                                    If CInt(Series(series_index).Split("-")(0)) < tu_tuan Then tu_tuan = Series(series_index).Split("-")(0)
+                                    If CInt(Series(series_index).Split("-")(0)) > den_tuan Then den_tuan = Series(series_index).Split("-")(0)
                                 End If
                             Next
                             ' Week numbers in the file count from TuanDau, whose week contains
@@ -118,6 +122,8 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                             ' An empty week list means the class runs for the whole term.
                             tu_tuan = getMinFilter(mdtTuan, "Tuan_thu")
                             den_tuan = getMaxFilter(mdtTuan, "Tuan_thu")
+                            tu_ngay = getMinFilter(mdtTuan, "Tu_ngay")
+                            den_ngay = getMaxFilter(mdtTuan, "Tu_ngay")
                         End If
                         Dim ID_lops = "0"
                         Dim ID_he = 0
@@ -130,7 +136,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                             Dim dsChuyenNganh As New List(Of Integer)
                             Dim lops = rowImport("Ten_lops").ToString.Split(",")
                             For j = 0 To lops.Length - 1
-                                Dim dr_Lop As DataRow() = dtLop.Select("Ten_lop = '" & lops(j) & "'")
+                                Dim dr_Lop As DataRow() = dtLop.Select("Ten_lop = '" & lops(j).Replace("'", "''") & "'")
                                 ' Only class names matching exactly one row count. Unmatched names
                                 ' are dropped without notice.
                                 If dr_Lop.Length = 1 Then
@@ -146,7 +152,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                             If dsChuyenNganh.Count = 1 Then ID_chuyen_nganh = dsChuyenNganh(0)
                         End If
                         If Not String.IsNullOrEmpty(rowImport("Khoa").ToString) Then
-                            Dim dr_Khoa = dtKhoa.Select("Ma_khoa = '" & rowImport("Khoa") & "'")
+                            Dim dr_Khoa = dtKhoa.Select("Ma_khoa = '" & rowImport("Khoa").ToString.Replace("'", "''") & "'")
                             If dr_Khoa.Length = 1 Then
                                 Khoa = dr_Khoa(0)("ID_khoa")
                             End If
@@ -156,8 +162,8 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                         End If
                         lopTinChi.Tu_tuan = tu_tuan
                         lopTinChi.Den_tuan = den_tuan
-                        ' If no week list was given, the dates were never set, and the fallback
-                        ' takes the earliest and latest week start dates of the term.
+                        ' If no week list was given, the dates are the earliest and latest week
+                        ' start dates of the term.
                         Try
                             lopTinChi.Tu_ngay = tu_ngay
                             lopTinChi.Den_ngay = den_ngay
@@ -235,7 +241,7 @@ END")
                         End If
                         ' Each semicolon segment gets its own date range, so one event is inserted
                         ' per segment and per day slot.
-                        Dim Series = rowImport("TuanHoc").ToString.Split(";")
+                        Dim Series = rowImport("TuanHoc").ToString.Replace("'", "").Replace(",", ";").Split(";")
                         For series_index = 0 To Series.Count - 1
                             For Each item As _Sk_BELTAREX In dsSuKien
                                 Dim su_kien As New ESS.Bussines.Su_kienModel
@@ -250,7 +256,7 @@ END")
                                 If item.SoPhong <> "" Then
                                     ' A room is linked only when exactly one room has that number.
                                     ' Otherwise ID_phong is left unset.
-                                    Dim dr_Phong As DataRow() = dtPhong.Select("So_phong = '" & item.SoPhong & "'")
+                                    Dim dr_Phong As DataRow() = dtPhong.Select("So_phong = '" & item.SoPhong.ToString.Replace("'", "''") & "'")
                                     If dr_Phong.Length = 1 Then
                                         su_kien.ID_phong = dr_Phong(0)("ID_phong")
                                     End If
@@ -258,7 +264,7 @@ END")
                                 If Not String.IsNullOrEmpty(rowImport("MaGV").ToString) Then
                                     ' The lecturer is set only when exactly one staff code
                                     ' matches.
-                                    Dim dr_GV = dtGV.Select("Ma_cb = '" & rowImport("MaGV") & "'")
+                                    Dim dr_GV = dtGV.Select("Ma_cb = '" & rowImport("MaGV").ToString.Replace("'", "''") & "'")
                                     If dr_GV.Length = 1 Then
                                         su_kien.ID_cb = dr_GV(0)("ID_cb")
                                     End If
@@ -295,8 +301,8 @@ END")
                     End If
                 Next
 
+                Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
-            Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
             ' Rows handled before an exception stay saved, and the rest of the file is not
             ' processed.
