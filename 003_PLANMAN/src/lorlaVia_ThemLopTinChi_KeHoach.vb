@@ -16,13 +16,14 @@ Public Class lorlaVia_ThemLopTinChi_KeHoach
     End Sub
 
     Private Sub cmdmoThemLop_Click(sender As Object, e As EventArgs) Handles cmdmoThemLop.Click
-        If txtSo_lop.Text = "" Then
+        Dim So_lop_nhap As Integer
+        If Not Integer.TryParse(txtSo_lop.Text.Trim, So_lop_nhap) Then
             Thongbao("Mời bạn nhập số lớp cần mở !", MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
             Exit Sub
         End If
         ' Tag "1" marks confirmation; closing through Thoat leaves Tag unset and So_lop unchanged.
         Me.Tag = "1"
-        So_lop = CInt(txtSo_lop.Text.Trim)
+        So_lop = So_lop_nhap
         Me.Close()
     End Sub
 
