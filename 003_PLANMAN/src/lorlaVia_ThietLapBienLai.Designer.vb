@@ -44,7 +44,7 @@ Partial Class lorlaVia_ThietLapBienLai
         '
         'dtpTuNgayNop
         '
-        Me.dtpTuNgayNop.CustomFormat = "hh:mm:ss : dd/MM/yyyy"
+        Me.dtpTuNgayNop.CustomFormat = "HH:mm:ss : dd/MM/yyyy"
         Me.dtpTuNgayNop.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpTuNgayNop.Location = New System.Drawing.Point(264, 102)
         Me.dtpTuNgayNop.Name = "dtpTuNgayNop"
@@ -92,7 +92,7 @@ Partial Class lorlaVia_ThietLapBienLai
         '
         'dtpDenNgayNop
         '
-        Me.dtpDenNgayNop.CustomFormat = "hh:mm:ss : dd/MM/yyyy"
+        Me.dtpDenNgayNop.CustomFormat = "HH:mm:ss : dd/MM/yyyy"
         Me.dtpDenNgayNop.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtpDenNgayNop.Location = New System.Drawing.Point(264, 133)
         Me.dtpDenNgayNop.Name = "dtpDenNgayNop"
