@@ -24,12 +24,13 @@ Public Class lorlaVia_ThietLapBienLaiDanhSach
         Try
             ' No row is focused when the grid is empty or the auto filter row has focus.
             If IsNothing(grvDanhSach.GetFocusedDataRow) Then Exit Sub
-            Dim frmCaiDat = New lorlaVia_ThietLapBienLai(grvDanhSach.GetFocusedDataRow)
+            Using frmCaiDat = New lorlaVia_ThietLapBienLai(grvDanhSach.GetFocusedDataRow)
             frmCaiDat.StartPosition = FormStartPosition.CenterScreen
             frmCaiDat.ShowDialog()
             ' The dialog's Tag is read as a Boolean, so the list reloads only when it converts to
             ' True; a Tag left as Nothing reads as False.
             If frmCaiDat.Tag Then Load()
+            End Using
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
