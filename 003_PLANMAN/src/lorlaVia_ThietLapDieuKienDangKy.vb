@@ -39,6 +39,8 @@ Public Class lorlaVia_ThietLapDieuKienDangKy
             ' Stays False when any update throws, because the catch skips this line.
             Me.Tag = True
         Catch ex As Exception
+            ClearCacheContainKey("PLAN_TinhChatDangKy")
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
