@@ -21,12 +21,15 @@ Public Class lorlaVia_ThietLapThamSoDanhGiaThichNghi
             Next
             MessageBox.Show("Cập nhật thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
 
     Private Shared Function ToSqlLiteral(value As Object) As String
+        If value Is Nothing OrElse IsDBNull(value) Then
+            Return "NULL"
+        End If
         If TypeOf value Is String Then
             Return "N'" & CStr(value).Replace("'", "''") & "'"
         End If
