@@ -33,7 +33,7 @@ Public Class lorlaVia_ThietLapThamSoDiTruyen
             Next
             MessageBox.Show("Cập nhật thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
