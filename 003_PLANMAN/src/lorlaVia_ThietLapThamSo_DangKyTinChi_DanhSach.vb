@@ -29,21 +29,21 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach
             dtKhoa = ESSConnect.Connect.SelectTable("Select * FROM dmKhoa", False, ESSConnect.CacheConnect.CacheExpiryTime.LongCacheExpiry)
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
     Private Sub lorlaVia_ThietLapDangKyTinChiList_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
-        br.Dispose()
+        Using br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
 
             Dim objectThietLapDangKyTinChi As New QuyDinhSoTinChi
-            Dim frm As New lorlaVia_ThietLapThamSo_DangKyTinChi(False)
+            Using frm As New lorlaVia_ThietLapThamSo_DangKyTinChi(False)
             Do
                 frm.ShowDialog()
                 If Not frm.Thoat Then
@@ -85,6 +85,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach
                     Exit Do
                 End If
             Loop
+            End Using
 
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information)
@@ -134,7 +135,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach
         Try
             Dim dtData As DataTable = GetChonGirdView(grvDanhSach)
             Dim objectThietLapDangKyTinChi As New QuyDinhSoTinChi
-            Dim frm As New lorlaVia_ThietLapThamSo_DangKyTinChi(True)
+            Using frm As New lorlaVia_ThietLapThamSo_DangKyTinChi(True)
             If (CheckSelectedGridView()) Then
                 objectThietLapDangKyTinChi = objQuyDinhSoTinChi_bll.GetQuyDinhSoTinChi(mID_he, mID_khoa, mKhoa_hoc, mKy_dang_ky)
             Else
@@ -165,6 +166,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach
                     Exit Do
                 End If
             Loop
+            End Using
 
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information)
@@ -198,7 +200,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach
                 Thongbao("Bạn hãy chọn thông tin đăng ký cần xóa !", MsgBoxStyle.OkOnly)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
 
@@ -274,7 +276,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach
         Try
 
             Dim objectThietLapDangKyTinChi As New QuyDinhSoTinChi
-            Dim frm As New lorlaVia_ThietLapThamSo_DangKyTinChi(False)
+            Using frm As New lorlaVia_ThietLapThamSo_DangKyTinChi(False)
             If (CheckSelectedGridView()) Then
                 objectThietLapDangKyTinChi = objQuyDinhSoTinChi_bll.GetQuyDinhSoTinChi(mID_he, mID_khoa, mKhoa_hoc, mKy_dang_ky)
             Else
@@ -300,6 +302,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach
                     Exit Do
                 End If
             Loop
+            End Using
 
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information)
