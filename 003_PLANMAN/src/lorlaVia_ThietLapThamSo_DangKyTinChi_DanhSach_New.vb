@@ -29,7 +29,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach_New
             End If
             LoadData()
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -80,6 +80,7 @@ WHERE 1 = 1"
             grcDanhSach.DataSource = dtSource
             grvDanhSach.BestFitColumns()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Sub LoadDataChiTiet()
