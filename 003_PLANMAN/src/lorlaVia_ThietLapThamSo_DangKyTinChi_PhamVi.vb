@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports ESS.Objects
 Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_PhamVi
-    Dim mThoat As Boolean
+    Dim mThoat As Boolean = True
     ''' <summary>
     ''' True when the dialog was left with Close, False after Save, so the caller knows whether to
     ''' read getValueFromUI.
