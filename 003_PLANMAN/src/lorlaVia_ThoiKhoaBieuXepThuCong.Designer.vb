@@ -179,7 +179,7 @@ Partial Class lorlaVia_ThoiKhoaBieuXepThuCong
         Me.cmdClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cmdClose.Appearance.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdClose.Appearance.Options.UseFont = True
-        Me.cmdClose.ImageIndex = 4
+        Me.cmdClose.ImageIndex = 7
         Me.cmdClose.ImageList = Me.ImgMain
         Me.cmdClose.Location = New System.Drawing.Point(885, 534)
         Me.cmdClose.Name = "cmdClose"
