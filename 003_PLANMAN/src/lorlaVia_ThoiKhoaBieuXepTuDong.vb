@@ -4,9 +4,9 @@ Public Class lorlaVia_ThoiKhoaBieuXepTuDong
     Private _Save As Boolean = False
     Private Sub lorlaVia_ThoiKhoaBieuXepTuDong_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         ' An angle of 90 degrees runs the gradient from top to bottom.
-        Dim b As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
-        b.Dispose()
+        Using b As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
