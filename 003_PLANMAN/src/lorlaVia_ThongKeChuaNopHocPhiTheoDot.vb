@@ -46,6 +46,7 @@ Public Class lorlaVia_ThongKeChuaNopHocPhiTheoDot
                     Exit Sub
                 End If
                 Dim lydo As String = InputBox("Nhập lý do huỷ sinh viên", "Nhập", gobjUser.UserName & " huỷ vì ...... ./.")
+                If lydo = "" Then Exit Sub
                 For Each dr As DataRow In tbListAll.Rows
                     ESSConnect.Connect.Execute("UPDATE STU_DanhSachLopTinChi SET Huy_dang_ky = 1, Ly_do = N'" & lydo.Replace("'", "''") & "' WHERE ID = " & dr("ID"))
                 Next
