@@ -8,8 +8,8 @@ Imports ESSConnect
 Public Class lorlaVia_ThongKeCoVanDuyetDangKy
     ''' <summary>
     ''' Set only at the end of Load, so SelectedIndexChanged raised while the semester and year
-    ''' combos are being filled is ignored. FillDot never runs on load, so the round list stays
-    ''' empty until the user changes semester or year.
+    ''' combos are being filled is ignored. FillDot then runs once at the end of Load, so the round
+    ''' list is filled for the preselected semester and year.
     ''' </summary>
     Dim mLoader As Boolean = False
 
@@ -17,6 +17,7 @@ Public Class lorlaVia_ThongKeCoVanDuyetDangKy
         Add_Hocky(cmbHocKy)  ' them dien dang du liep vao conbo hoc ky
         Add_Namhoc(cmbNamHoc) 'them dien du lieu vao combo nam hoc
         mLoader = True
+        FillDot()
     End Sub
     Private Sub cmbNamHoc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNamHoc.SelectedIndexChanged
         If (mLoader) Then FillDot()
@@ -43,7 +44,7 @@ Public Class lorlaVia_ThongKeCoVanDuyetDangKy
         Try
             mdlCommon.ExportGirdControlToFile(grcDanhSach)
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
