@@ -360,6 +360,7 @@ Public Class lorlaVia_ThongKeDangKy
                 frm.ShowDialog()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
         Me.Cursor = Cursors.Default
     End Sub
@@ -409,6 +410,7 @@ Public Class lorlaVia_ThongKeDangKy
                 frm.ShowDialog()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
         Me.Cursor = Cursors.Default
     End Sub
