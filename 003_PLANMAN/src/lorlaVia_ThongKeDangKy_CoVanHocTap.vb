@@ -295,7 +295,7 @@ Public Class lorlaVia_ThongKeDangKy_CoVanHocTap
 
         Try
             ' Prints the table currently bound to fg under this report's name, so the matching
-            ' list should be loaded first. Any exception in this block is discarded, and the
+            ' list should be loaded first. Any exception in this block is shown to the user, and the
             ' cursor reset below still runs.
             tblData = CType(fg.DataSource, DataTable)
             If tblData.Rows.Count > 0 Then
@@ -329,7 +329,7 @@ Public Class lorlaVia_ThongKeDangKy_CoVanHocTap
                 objFrm.ShowDialog("DSDaPheDuyetSinhVienDangKy", dt, "", "", "", Nothing, "", Nothing, "", Nothing, Nothing)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message())
         End Try
         Me.Cursor = Cursors.Default
     End Sub
@@ -364,7 +364,7 @@ Public Class lorlaVia_ThongKeDangKy_CoVanHocTap
                 objFrm.ShowDialog("DSChuaPheDuyetSinhVienDangKy", dt, "", "", "", Nothing, "", Nothing, "", Nothing, Nothing)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message())
         End Try
         Me.Cursor = Cursors.Default
     End Sub
@@ -400,7 +400,7 @@ Public Class lorlaVia_ThongKeDangKy_CoVanHocTap
                 objFrm.ShowDialog("DSKhongPheDuyetSinhVienDangKy", dt, "", "", "", Nothing, "", Nothing, "", Nothing, Nothing)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message())
         End Try
 
         Me.Cursor = Cursors.Default
