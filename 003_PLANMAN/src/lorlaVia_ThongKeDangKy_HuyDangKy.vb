@@ -66,6 +66,7 @@ Public Class lorlaVia_ThongKeDangKy_HuyDangKy
                 grdLopTinChi.DataSource = dt.DefaultView
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
