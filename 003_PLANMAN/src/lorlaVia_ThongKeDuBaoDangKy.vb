@@ -142,7 +142,7 @@ Public Class lorlaVia_ThongKeDuBaoDangKy
                 ' Get_KyThuByHocKyNamHoc returns that index for the chosen term and each class's
                 ' Nien_khoa. On schedule counts subjects planned for exactly that term that the
                 ' student has no mark for yet. Retake counts subjects from earlier terms whose
-                ' highest letter grade is F or F+. Ahead looks at subjects from later terms.
+                ' best letter grade is F or F+. Ahead looks at subjects from later terms.
                 ' ISNULL turns a subject missing from a subquery into 0. The final WHERE drops
                 ' subjects whose three counts are all 0, and DISTINCT collapses a subject listed
                 ' in several programme rows.
@@ -160,8 +160,8 @@ Public Class lorlaVia_ThongKeDuBaoDangKy
 		                                SELECT COUNT(*) Hoc_lai, ID_mon FROM STU_DanhSach t1
 		                                JOIN STU_Lop t2 ON t1.ID_lop = t2.ID_lop
 		                                JOIN PLAN_ChuongTrinhDaoTaoChiTiet t3 ON t3.ID_dt = t2.ID_dt AND Ky_thu < dbo.Get_KyThuByHocKyNamHoc(@Hoc_ky,@Nam_hoc,t2.Nien_khoa)
-		                                WHERE EXISTS (SELECT a.ID_diem FROM MARK_Diem_TC a JOIN MARK_DiemThi_TC b ON a.ID_diem = b.ID_diem WHERE a.ID_sv = t1.ID_sv AND a.ID_mon =  t3.ID_mon
-		                                GROUP BY a.ID_diem HAVING  MAX(Diem_chu) IN ('F','F+'))
+		                                WHERE EXISTS (SELECT a.ID_sv FROM MARK_Diem_TC a JOIN MARK_DiemThi_TC b ON a.ID_diem = b.ID_diem WHERE a.ID_sv = t1.ID_sv AND a.ID_mon =  t3.ID_mon
+		                                GROUP BY a.ID_sv, a.ID_mon HAVING  MIN(Diem_chu) IN ('F','F+'))
 		                                AND t1.ID_lop IN (SELECT ID_ FROM dbo.SplitStringTable(@ID_lops,','))
 		                                GROUP BY ID_mon
 		                                ) tblHocLai ON tblHocLai.ID_mon = a.ID_mon
@@ -169,11 +169,11 @@ Public Class lorlaVia_ThongKeDuBaoDangKy
 		                                SELECT COUNT(*) Hoc_vuot, ID_mon FROM STU_DanhSach t1
 		                                JOIN STU_Lop t2 ON t1.ID_lop = t2.ID_lop
 		                                JOIN PLAN_ChuongTrinhDaoTaoChiTiet t3 ON t3.ID_dt = t2.ID_dt AND Ky_thu > dbo.Get_KyThuByHocKyNamHoc(@Hoc_ky,@Nam_hoc,t2.Nien_khoa)
-		                                WHERE (SELECT Sum(c.So_hoc_trinh) FROM MARK_Diem_TC a 
+		                                WHERE (SELECT MAX(c.So_hoc_trinh) FROM MARK_Diem_TC a 
 		                                JOIN MARK_DiemThi_TC b ON a.ID_diem = b.ID_diem 
 		                                JOIN PLAN_ChuongTrinhDaoTaoChiTiet c ON c.ID_dt = a.ID_dt AND c.ID_mon = a.ID_mon
 		                                WHERE a.ID_sv = t1.ID_sv AND a.ID_mon =  t3.ID_mon
-		                                GROUP BY a.ID_diem HAVING  MAX(Diem_chu) NOT IN ('F','F+')) >= (SELECT SUM(So_hoc_trinh) FROM PLAN_ChuongTrinhDaoTao WHERE Ky_thu <  dbo.Get_KyThuByHocKyNamHoc(@Hoc_ky,@Nam_hoc,t2.Nien_khoa) and ID_dt = T2.ID_lop)
+		                                GROUP BY a.ID_sv, a.ID_mon HAVING  MIN(Diem_chu) NOT IN ('F','F+')) >= (SELECT SUM(So_hoc_trinh) FROM PLAN_ChuongTrinhDaoTao WHERE Ky_thu <  dbo.Get_KyThuByHocKyNamHoc(@Hoc_ky,@Nam_hoc,t2.Nien_khoa) and ID_dt = T2.ID_dt)
 		                                AND t1.ID_lop IN (SELECT ID_ FROM dbo.SplitStringTable(@ID_lops,','))
 		                                GROUP BY ID_mon
 		                                ) tblHocVuot ON tblHocVuot.ID_mon = a.ID_mon 
