@@ -83,14 +83,14 @@ Public Class lorlaVia_ThongKeGiaoVienDayNhieuCoSo
                     If sk.ID_cb > 0 Then
                         SplashScreenManager.Default.SetWaitFormDescription("Tìm giáo viên dạy khác cơ sở")
                         ' A clash needs the same teacher in another session on another campus, on
-                        ' the same day, with sk's first period inside x's periods. The weeks must
+                        ' the same day, with sk's periods overlapping x's periods. The weeks must
                         ' overlap. Example: x.Tiet=3, So_tiet=3 covers 3 to 5, so sk.Tiet=4
                         ' matches and 6 does not. Sessions with a negative Thu or Tiet are left
                         ' out.
                         Dim dsTrung As List(Of Su_kienModel) = (From x In mListSuKien
                                                                 Where x.ID_cb = sk.ID_cb And x.ID <> sk.ID And x.ID_co_so <> sk.ID_co_so And
                                                                                                             x.Thu = sk.Thu And
-                                                                sk.Tiet >= x.Tiet And x.Tiet + x.So_tiet - 1 >= sk.Tiet And x.Thu >= 0 And x.Tiet >= 0 And
+                                                                sk.Tiet + sk.So_tiet - 1 >= x.Tiet And x.Tiet + x.So_tiet - 1 >= sk.Tiet And x.Thu >= 0 And x.Tiet >= 0 And
                                                                 (x.Tu_tuan <= sk.Tu_tuan And x.Den_tuan >= sk.Den_tuan Or x.Tu_tuan >= sk.Tu_tuan And x.Tu_tuan <= sk.Den_tuan Or x.Den_tuan >= sk.Tu_tuan And x.Den_tuan <= sk.Den_tuan Or
                                                                 x.Tu_tuan >= sk.Tu_tuan And x.Den_tuan <= sk.Den_tuan)).ToList
 
@@ -126,8 +126,8 @@ Public Class lorlaVia_ThongKeGiaoVienDayNhieuCoSo
     Private Sub InsertRow(ByVal dt As DataTable, ByVal sk As Su_kienModel, ByVal Nhip As Integer, ByVal Beat As Integer, ByVal Dien_giai As String)
         Try
             Dim dr = dt.NewRow
-            ' With no matching class, the next use of LopTinChi throws, the empty Catch swallows
-            ' it, and the row is not added.
+            ' With no matching class, the next use of LopTinChi throws, the Catch shows the
+            ' message, and the row is not added.
             Dim LopTinChi As LopTinChiModel = (From x In mListLopTinChi Where x.ID_lop_tc = sk.ID_lop_tc).FirstOrDefault
             If sk.ID_lop_lt > 0 Then
                 dr("Loai_lop") = "TH"
@@ -169,7 +169,7 @@ Public Class lorlaVia_ThongKeGiaoVienDayNhieuCoSo
             dr("Dien_giai") = Dien_giai
             dt.Rows.Add(dr)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
