@@ -65,7 +65,8 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                         "so_sv_n2_HocLai=" & so_sv_n2_HocLai & "," &
                         "so_sv_n1_caithiendiem=" & so_sv_n1_caithiendiem & "," &
                         "so_sv_n2_caithiendiem=" & so_sv_n2_caithiendiem & "," &
-                        "Tong_so_sinhvien=" & Tong_so_sinhvien &
+                        "Tong_so_sinhvien=" & Tong_so_sinhvien & "," &
+                        "So_lop_mo=" & So_lop_mo &
                         " WHERE ID_ky_dang_ky= " & luDot.EditValue & " AND ID_co_so=" & dtDulieu.Item(i).Item("ID_co_so") & " AND ID_mon=" & dtDulieu.Item(i).Item("ID_mon") & " AND So_tin_chi" & "=" & dtDulieu.Item(i).Item("So_tin_chi")
                 Else
                     SQL = "INSERT INTO PLAN_ThongKe_HocLaiCaiThien_TheoCoSo " &
