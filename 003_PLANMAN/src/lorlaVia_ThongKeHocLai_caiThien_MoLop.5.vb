@@ -121,12 +121,10 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                                     ' coefficient 1.
                                     SQL = "INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky,Ky_hieu_lop_tc,ID_mon,So_tin_chi,He_so,ID_co_so_dao_tao)" &
                                           " VALUES (" & luDot.EditValue & ",N'" & dtMon.Rows(0)!Ky_hieu.ToString.Trim.Replace("'", "''") & "-HL',"
-                                    SQL &= oRow!ID_mon & "," & oRow!So_tin_chi & ",1," & oRow!ID_co_so & ")"
+                                    SQL &= oRow!ID_mon & "," & oRow!So_tin_chi & ",1," & oRow!ID_co_so & ") SELECT SCOPE_IDENTITY() ID_mon_tc"
 
-                                    clsDM.Execute(SQL)
-                                    ' The new course's id is read back as the largest ID_mon_tc in
-                                    ' the table.
-                                    SQL = "SELECT Max(ID_mon_tc) ID_mon_tc FROM PLAN_MonTinChi_TC"
+                                    ' The new course's id is read back in the same batch as its
+                                    ' insert.
                                     Dim dtMax As DataTable = clsDM.LoadDanhMuc(SQL)
                                     If dtMax.Rows.Count > 0 Then
                                         ID_mon_tc = dtMax.Rows(0)!ID_mon_tc
