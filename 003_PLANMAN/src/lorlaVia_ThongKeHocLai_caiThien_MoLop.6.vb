@@ -100,10 +100,8 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                         If dtKyHieuMon.Rows.Count > 0 Then
                             SQL = "INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, Ky_hieu_lop_tc, ID_mon, So_tin_chi, He_so, ID_co_so_dao_tao) VALUES (" & luDot.EditValue & _
                         ",N'" & dtKyHieuMon.Rows(0).Item("Ky_hieu").ToString.Trim.Replace("'", "''") & "-HL" & "'," & dr_daChon("ID_mon") & _
-                        "," & dr_daChon("So_tin_chi") & ",1," & dr_daChon("ID_co_so") & ")"
-                            clsDM.Execute(SQL)
-                            SQL = "SELECT Max(ID_mon_tc) ID_mon_tc FROM PLAN_MonTinChi_TC"
-                            Dim dt_mon_tc_new As DataTable = clsDM.LoadDanhMuc(SQL)
+                        "," & dr_daChon("So_tin_chi") & ",1," & dr_daChon("ID_co_so") & ") SELECT SCOPE_IDENTITY() ID_mon_tc"
+                            Dim dt_mon_tc_new As DataTable = ESSConnect.Connect.SelectTable(SQL)
                             If dt_mon_tc_new.Rows.Count > 0 Then
                                 ID_mon_tc = dt_mon_tc_new.Rows(0).Item("ID_mon_tc")
                             End If
@@ -173,13 +171,13 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                                             & mdlCommon.ConvertDateToStringSql(dt_cuaky.Rows(0).Item("Den_ngay")) & "'," & dt_cuaky.Rows(0).Item("Tu_tuan") & "," & dt_cuaky.Rows(0).Item("Den_tuan") & ")")
                                 End If
 
-                                SQL = "UPDATE PLAN_ThongKe_HocLaiCaiThien_TheoCoSo SET Da_mo=1, So_lop_mo = " & so_lop_mo_them & " WHERE ID_ky_dang_ky=" & Ky_dang_ky & " AND ID_co_so=" & dr_daChon("ID_co_so") & " AND ID_mon=" & CInt(dr_daChon("ID_mon").ToString.Trim) & " AND So_tin_chi=" & dr_daChon("So_tin_chi")
-                                clsDM.Execute(SQL)
-
                             Catch ex As Exception
                                 mdlMsg.Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                             End Try
                         Next
+
+                        SQL = "UPDATE PLAN_ThongKe_HocLaiCaiThien_TheoCoSo SET Da_mo=1, So_lop_mo = dbo.getSoLopDaMo(ID_co_so,ID_ky_dang_ky,ID_mon) WHERE ID_ky_dang_ky=" & Ky_dang_ky & " AND ID_co_so=" & dr_daChon("ID_co_so") & " AND ID_mon=" & CInt(dr_daChon("ID_mon").ToString.Trim) & " AND So_tin_chi=" & dr_daChon("So_tin_chi")
+                        clsDM.Execute(SQL)
 
                         mdlMsg.Thongbao("Thành công", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
 
