@@ -52,7 +52,7 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
             Dim tbThongKe As DataTable = Connect.SelectTable(SQL)
             For i As Integer = 0 To tbMon_tmp.Rows.Count - 1
                 ' The rows in the checked table that share this course, one per campus or credit
-                ' variant; j = 0 marks the first of them.
+                ' variant.
                 Dim rows As DataRow() = dv.Table.Select("ID_mon = '" & CInt(tbMon_tmp.Rows(i)("ID_mon").ToString) & "'")
                 For j As Integer = 0 To rows.Length - 1
                     Dim r As DataRow = rows(j)
@@ -85,11 +85,9 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                         If tbKT.Rows.Count = 0 Then
                             If tbMon.Rows.Count > 0 Then
                                 SQL = "INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky,Ky_hieu_lop_tc,ID_mon,So_tin_chi,He_so,ID_co_so_dao_tao) " &
-                                    "VALUES (" & luDot.EditValue & ",N'" & tbMon.Rows(0)("Ky_hieu").ToString.Trim.Replace("'", "''") & "-HL" & "'," & r("ID_mon") & "," & r("So_tin_chi") & ",1," & r("ID_co_so") & ")"
-                                clsDM.Execute(SQL)
-                                ' The new credit course's ID is taken as the largest ID in the
-                                ' table right after the insert.
-                                SQL = "SELECT Max(ID_mon_tc) ID_mon_tc FROM PLAN_MonTinChi_TC"
+                                    "VALUES (" & luDot.EditValue & ",N'" & tbMon.Rows(0)("Ky_hieu").ToString.Trim.Replace("'", "''") & "-HL" & "'," & r("ID_mon") & "," & r("So_tin_chi") & ",1," & r("ID_co_so") & ") SELECT SCOPE_IDENTITY() ID_mon_tc"
+                                ' The new credit course's ID is read back in the same batch as
+                                ' its insert.
                                 Dim tbTmp As DataTable = clsDM.LoadDanhMuc(SQL)
                                 If tbTmp.Rows.Count > 0 Then
                                     ID_mon_tc = tbTmp.Rows(0)("ID_mon_tc")
@@ -122,9 +120,7 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                             clsDM.Execute(SQL)
                             'end phạm vi
 
-                            If j = 0 Then
-                                SQL = "DELETE PLAN_LopTinChi_TC WHERE ID_mon_tc=" & ID_mon_tc & ""
-                            End If
+                            SQL = "DELETE PLAN_LopTinChi_TC WHERE ID_mon_tc=" & ID_mon_tc & ""
                             clsDM.Execute(SQL)
                             Dim Xa_hoi As String = ""
                             Dim ID_sv_tmps As Object() = tbThongKe.Select("ID_co_so = " & r("ID_co_so") & " AND ID_mon = " & r("ID_mon"))
@@ -144,8 +140,8 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                                     "VALUES (" & ID_mon_tc & "," & ii + 1 & ",6," & CInt(txtSo_sv_lop_DuKien.Text) & ",N'" & Ten_lop_hp.Replace("'", "''") & "','" & CDate(tbTuan.Rows(0)("Tu_ngay")).ToString("yyyy-MM-dd") & "', '" & CDate(tbTuan.Rows(0)("Den_ngay")).ToString("yyyy-MM-dd") & "', " & tbTuan.Rows(0)("Tu_tuan") & ", " & tbTuan.Rows(0)("Den_tuan") & ", '" & ID_dts & "', '" & EN & "') SELECT @@IDENTITY "
 
                                 Dim tbInsert As DataTable
-                                ' A failure here only shows a message and moves on to the next
-                                ' class of the same course.
+                                ' A failure here shows a message, is kept as the row's status
+                                ' and moves on to the next class of the same course.
                                 Try
                                     tbInsert = Connect.SelectTable(SQL)
                                     Dim Thanh_cong As Integer = tbInsert.Rows(0)(0)
@@ -163,11 +159,12 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                                         " WHERE ID_ky_dang_ky=" & Ky_dang_ky & " AND ID_co_so=" & r("ID_co_so") & " AND ID_mon=" & CInt(r("ID_mon").ToString.Trim) & " AND So_tin_chi=" & r("So_tin_chi")
                                     clsDM.Execute(SQL)
                                 Catch ex As Exception
+                                    r("Trang_thai") = ex.Message
                                     ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                                 End Try
 
                             Next
-                            r("Trang_thai") = "Thành công"
+                            If IsDBNull(r("Trang_thai")) Then r("Trang_thai") = "Thành công"
                         End If
 
                     Else
