@@ -134,9 +134,10 @@ WHERE b.Nam_hoc = (SELECT TOP 1 Nam_hoc FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_k
             For Each ngaynghile As DataRow In dtNgayNghiLeFull.Rows
                 Dim mListData As List(Of Su_kienModel)
                 ' Keeps only events with a scheduled day and period whose week range contains the
-                ' holiday's week, inclusive at both ends.
+                ' holiday's week, inclusive at both ends, and of the classes chosen, if any.
                 mListData = mListSuKien.Where(Function(x) ngaynghile("Thus").ToString.Split(",").Contains(x.Thu) And x.Thu >= 0 And x.Tiet >= 0 _
-                                              And x.Tu_tuan <= ngaynghile("Tuan_thu") And ngaynghile("Tuan_thu") <= x.Den_tuan).ToList
+                                              And x.Tu_tuan <= ngaynghile("Tuan_thu") And ngaynghile("Tuan_thu") <= x.Den_tuan _
+                                              And (mID_lops = "" OrElse mListIDLop.Any(Function(l) x.ID_lops.Contains(CInt(l))))).ToList
                 For Each sk In mListData
                     ' The holiday name fills both Nhip and Beat, which the grid sorts on, so rows
                     ' stay ordered by holiday.
@@ -237,6 +238,7 @@ WHERE b.Nam_hoc = (SELECT TOP 1 Nam_hoc FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_k
         Try
             ExportToExcel(grcDanhSach)
         Catch ex As Exception
+            ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
