@@ -58,7 +58,7 @@ Public Class lorlaVia_ThongKeLopChuaCoLich
                     Dim dr As DataRow = tbLoptinchi.Rows(i)
                     ' With a filter set, a section with no class ids cannot match any choice, so
                     ' it is dropped.
-                    If String.IsNullOrEmpty(dr("ID_lops")) Then
+                    If IsDBNull(dr("ID_lops")) OrElse String.IsNullOrEmpty(dr("ID_lops")) Then
                         tbLoptinchi.Rows.Remove(dr)
                     Else
                         Dim lst As String() = dr("ID_lops").Split(",")
@@ -148,6 +148,7 @@ Public Class lorlaVia_ThongKeLopChuaCoLich
             ExportGirdControlToFile(grcChuaGenLich)
             ExportGirdControlToFile(grcChuaXepLich)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
