@@ -169,6 +169,7 @@ Public Class lorlaVia_ThongKeTrungGiaoVien
         Try
             ExportGirdControlToFile(grcTrungGiaoVien)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
