@@ -172,7 +172,7 @@ Public Class lorlaVia_ThongKeTrungPhong
         Try
             ExportGirdControlToFile(grcTrungPhongHoc)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
