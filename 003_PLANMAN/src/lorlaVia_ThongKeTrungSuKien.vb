@@ -97,12 +97,15 @@ Public Class lorlaVia_ThongKeTrungSuKien
                         Next
                         NhipPhamVi += 1
                     End If
+                    ' The teacher and room checks also take an event that starts within sk's later
+                    ' periods when it lies outside the chosen groups; one inside them is checked on
+                    ' its own turn.
                     ' The teacher check runs only when ID_cb is exactly 36 characters long. If
                     ' ID_cb is Nothing, Length throws, and the whole scan ends in the Catch
                     ' without filling the grids.
                     If sk.ID_cb.Length = 36 Then
                         DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription("Tìm trùng giáo viên")
-                        Dim ListSuKienGV = mListSuKien.Where(Function(x) x.isXep = True And x.ID_cb = sk.ID_cb And x.ID <> sk.ID And x.Thu = sk.Thu And sk.Tiet >= x.Tiet And x.Tiet + x.So_tiet - 1 >= sk.Tiet And x.Thu >= 0 And x.Tiet >= 0 And (x.Tu_ngay <= sk.Tu_ngay And x.Den_ngay >= sk.Tu_ngay Or x.Tu_ngay <= sk.Den_ngay And x.Den_ngay >= sk.Den_ngay Or x.Tu_ngay >= sk.Tu_ngay And x.Den_ngay <= sk.Den_ngay Or x.Tu_ngay <= sk.Tu_ngay And x.Den_ngay >= sk.Den_ngay)).ToList
+                        Dim ListSuKienGV = mListSuKien.Where(Function(x) x.isXep = True And x.ID_cb = sk.ID_cb And x.ID <> sk.ID And x.Thu = sk.Thu And (sk.Tiet >= x.Tiet Or sk.Tiet + sk.So_tiet - 1 >= x.Tiet And Not ListIDLops.Any(Function(l) x.ID_lops.Contains(CInt(l)))) And x.Tiet + x.So_tiet - 1 >= sk.Tiet And x.Thu >= 0 And x.Tiet >= 0 And (x.Tu_ngay <= sk.Tu_ngay And x.Den_ngay >= sk.Tu_ngay Or x.Tu_ngay <= sk.Den_ngay And x.Den_ngay >= sk.Den_ngay Or x.Tu_ngay >= sk.Tu_ngay And x.Den_ngay <= sk.Den_ngay Or x.Tu_ngay <= sk.Tu_ngay And x.Den_ngay >= sk.Den_ngay)).ToList
                         If ListSuKienGV.Count > 0 Then
                             Call InsertRow(dtSuKienGiaoVien, sk, NhipGiaoVien, 1, "Sự kiện check")
                             For Each x In ListSuKienGV
@@ -114,7 +117,7 @@ Public Class lorlaVia_ThongKeTrungSuKien
                     ' Events with no room (ID_phong 0 or less) are not checked for room clashes.
                     If sk.ID_phong > 0 Then
                         DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription("Tìm trùng phòng học")
-                        Dim ListSuKienPH = mListSuKien.Where(Function(x) x.isXep = True And x.ID_phong = sk.ID_phong And x.ID <> sk.ID And x.Thu = sk.Thu And sk.Tiet >= x.Tiet And x.Tiet + x.So_tiet - 1 >= sk.Tiet And x.Thu >= 0 And x.Tiet >= 0 And (x.Tu_ngay <= sk.Tu_ngay And x.Den_ngay >= sk.Tu_ngay Or x.Tu_ngay <= sk.Den_ngay And x.Den_ngay >= sk.Den_ngay Or x.Tu_ngay >= sk.Tu_ngay And x.Den_ngay <= sk.Den_ngay Or x.Tu_ngay <= sk.Tu_ngay And x.Den_ngay >= sk.Den_ngay)).ToList
+                        Dim ListSuKienPH = mListSuKien.Where(Function(x) x.isXep = True And x.ID_phong = sk.ID_phong And x.ID <> sk.ID And x.Thu = sk.Thu And (sk.Tiet >= x.Tiet Or sk.Tiet + sk.So_tiet - 1 >= x.Tiet And Not ListIDLops.Any(Function(l) x.ID_lops.Contains(CInt(l)))) And x.Tiet + x.So_tiet - 1 >= sk.Tiet And x.Thu >= 0 And x.Tiet >= 0 And (x.Tu_ngay <= sk.Tu_ngay And x.Den_ngay >= sk.Tu_ngay Or x.Tu_ngay <= sk.Den_ngay And x.Den_ngay >= sk.Den_ngay Or x.Tu_ngay >= sk.Tu_ngay And x.Den_ngay <= sk.Den_ngay Or x.Tu_ngay <= sk.Tu_ngay And x.Den_ngay >= sk.Den_ngay)).ToList
                         If ListSuKienPH.Count > 0 Then
                             Call InsertRow(dtSuKienPhongHoc, sk, NhipPhongHoc, 1, "Sự kiện check")
                             For Each x In ListSuKienPH
@@ -215,7 +218,7 @@ Public Class lorlaVia_ThongKeTrungSuKien
                 System.Diagnostics.Process.Start(file.FileName)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
