@@ -53,9 +53,9 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             Me.grdViewMon.Columns.Add(colKyHieu)
 
             With colTen_mon
-                .Name = "Ky_hieu"
-                .DataPropertyName = "Ky_hieu"
-                .HeaderText = "Ký hiệu"
+                .Name = "Ten_mon"
+                .DataPropertyName = "Ten_mon"
+                .HeaderText = "Tên môn"
                 .Width = 40
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 .ReadOnly = False
@@ -243,7 +243,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
                 dtKhoaKyChuan.RowFilter = ""
             Next
             'Sắp gỡ môn SV việc lại và chưa đup điều kiện đi mở lớp
-            dvtk.RowFilter = "so_sv_hoc_lai>0 OR so_sv_n2_hoc_lai>0"
+            dvtk.RowFilter = "(so_sv_hoc_lai>0 OR so_sv_n2_hoc_lai>0)" & If(_filter = "", " AND FALSE", " AND NOT (" & _filter & ")")
             ' Only not-registered counts and Tong_so are changed in this loop, not the retake
             ' columns in the filter, so rows do not drop out of dvtk while it is indexed.
             For dong As Integer = 0 To dvtk.Count - 1
@@ -283,18 +283,18 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
                     'Cat so sinh  vien chua DK,Tong_sO, cot n2_chua_DK
                     dvtk(dong).Item("so_sv_chua_dk") = 0
                     dvtk(dong).Item("so_sv_n2_chua_dk") = 0
-                    dvtk(dong).Item("Tong_so") = ConvertInt(dvtk(dong).Item("so_sv_hoc_lai").ToString()) + ConvertInt(dvtk(dong).Item("so_sv_n2_hoc_lai").ToString())
+                    dvtk(dong).Item("Tong_so") = ConvertInt(dvtk(dong).Item("so_sv_hoc_lai")) + ConvertInt(dvtk(dong).Item("so_sv_n2_hoc_lai"))
                 Else 'da ton tai
                     'Cong vao cot chua dang ky vào cot học lại 
                     For row As Integer = 0 To dtTK.Rows.Count - 1
-                        ' The first row with the same Id_mon and So_hoc_trinh takes the retake
-                        ' counts.
-                        If dtTK.Rows(row)("Id_mon") = _id_mon And dtTK.Rows(row)("So_hoc_trinh") = _hoc_trinh Then
+                        ' The first row with the same Id_mon, So_hoc_trinh and Mon_nganh takes
+                        ' the retake counts.
+                        If dtTK.Rows(row)("Id_mon") = _id_mon And dtTK.Rows(row)("So_hoc_trinh") = _hoc_trinh And dtTK.Rows(row)("Mon_nganh") = _mon_nganh Then
                             dtTK.Rows(row)(_khoa_hoc.ToString & "_so_sv_hoc_lai") = ConvertInt(dtTK.Rows(row)(_khoa_hoc.ToString & "_so_sv_hoc_lai")) + ConvertInt(dvtk(dong)("so_sv_hoc_lai"))
                             dtTK.Rows(row)(_khoa_hoc.ToString & "_so_sv_n2_hoc_lai") = ConvertInt(dtTK.Rows(row)(_khoa_hoc.ToString & "_so_sv_n2_hoc_lai")) + ConvertInt(dvtk(dong)("so_sv_n2_hoc_lai"))
                             dvtk(dong).Item("so_sv_chua_dk") = 0
                             dvtk(dong).Item("so_sv_n2_chua_dk") = 0
-                            dvtk(dong).Item("Tong_so") = ConvertInt(dvtk(dong).Item("so_sv_hoc_lai").ToString()) + ConvertInt(dvtk(dong).Item("so_sv_n2_hoc_lai").ToString()) + ConvertInt(dtTK.Rows(row)("Tong_so").ToString())
+                            dvtk(dong).Item("Tong_so") = ConvertInt(dvtk(dong).Item("so_sv_hoc_lai")) + ConvertInt(dvtk(dong).Item("so_sv_n2_hoc_lai")) + ConvertInt(dtTK.Rows(row)("Tong_so"))
                             Exit For
                         End If
                     Next row
@@ -334,6 +334,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             dvtk.RowFilter = "Hoc_ky_Nam_hoc='X'"
             grdChiTiet.DataSource = dvtk
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
