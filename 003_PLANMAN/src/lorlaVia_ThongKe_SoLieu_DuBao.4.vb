@@ -56,7 +56,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
                     ' Đã có row này trong datatable rồi
                     ' Cộng đồn thêm thôi
                     For j As Integer = 0 To dtTK.Rows.Count - 1
-                        If dtTK.Rows(j)("Id_mon") = MonId And dtTK.Rows(j)("So_hoc_trinh") = soHocTrinh Then
+                        If dtTK.Rows(j)("Id_mon") = MonId And dtTK.Rows(j)("So_hoc_trinh") = soHocTrinh And dtTK.Rows(j)("Mon_nganh") = monNganh Then
                             dtTK.Rows(j)(khoaHoc.ToString + "_so_sv_ctdt") = ConvertInt(dtTK.Rows(j)(khoaHoc.ToString + "_so_sv_ctdt")) + ConvertInt(dv(i)("so_sv_ctdt"))
                             dtTK.Rows(j)(khoaHoc.ToString + "_so_sv_chua_dk") = ConvertInt(dtTK.Rows(j)(khoaHoc.ToString + "_so_sv_chua_dk")) + ConvertInt(dv(i)("so_sv_chua_dk"))
                             dtTK.Rows(j)(khoaHoc.ToString + "_so_sv_hoc_lai") = ConvertInt(dtTK.Rows(j)(khoaHoc.ToString + "_so_sv_hoc_lai")) + ConvertInt(dv(i)("so_sv_hoc_lai"))
@@ -235,6 +235,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
 
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
