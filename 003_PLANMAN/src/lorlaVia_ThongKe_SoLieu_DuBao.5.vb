@@ -67,7 +67,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
                     ' Retakes are students who have a grade minus those who passed.
                     mdtThongKe.Rows(i)("so_sv_hoc_lai") = CInt("0" & mdtThongKe.Rows(i)("so_sv_co_diem").ToString) - CInt("0" & mdtThongKe.Rows(i)("so_sv_dat").ToString)
 
-                    If mdtThongKe.Rows(i)("so_sv_n2_duoc_dk").ToString = "0" Then
+                    If mdtThongKe.Rows(i)("so_sv_n2_duoc_dk").ToString = "0" Or mdtThongKe.Rows(i)("so_sv_n2_duoc_dk").ToString = "" Then
                         mdtThongKe.Rows(i)("so_sv_n2_chua_dk") = CInt("0" & mdtThongKe.Rows(i)("so_sv_n2_ctdt").ToString) - CInt("0" & mdtThongKe.Rows(i)("so_sv_n2_co_diem").ToString)
                     Else
                         mdtThongKe.Rows(i)("so_sv_n2_chua_dk") = CInt("0" & mdtThongKe.Rows(i)("so_sv_n2_duoc_dk").ToString) - CInt("0" & mdtThongKe.Rows(i)("so_sv_n2_co_diem").ToString)
@@ -192,6 +192,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             Excel_Export()
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
