@@ -120,8 +120,8 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             Dim k As Integer
             Dim Chi_so As Integer
             ' This index moves by 2 for each cohort. Chi_so + 1 is the column after the last pair;
-            ' for example, 3 cohorts give Chi_so = 10 and the total at column 11.
-            Chi_so = 4
+            ' for example, 3 cohorts give Chi_so = 11 and the total at column 12.
+            Chi_so = 5
             For k = 0 To dvKhoaHoc.Count - 1
                 ' Both columns of a cohort get the same row-1 text, so they merge into one "Khóa"
                 ' heading. Equal row-2 texts next to each other merge as well.
