@@ -51,7 +51,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
 
     Private Sub btnChiTiet_Click(sender As Object, e As EventArgs) Handles btnChiTiet.Click
         Try
-            Dim dt As DataTable = CType(fg.DataSource, DataTable)
+            Dim dt As DataTable = CType(fg.DataSource, DataView).ToTable
             Dim rowSel As Integer = fg.RowSel
             Dim ColSel As Integer = fg.ColSel
             Dim stQuery As String = "SELECT a.ID_lop,Ten_lop FROM STU_LOP a " _
@@ -64,6 +64,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             _frmChiTiet.ReLoad(dtDSL)
             _frmChiTiet.ShowDialog()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -98,7 +99,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
 
                 For i As Integer = 0 To dvView.Count - 1
                     ' Only courses with a positive planned class count get credit classes.
-                    If dvView.Item(i)("So_lop_dukien_mo") > 0 Then
+                    If Not IsDBNull(dvView.Item(i)("So_lop_dukien_mo")) AndAlso dvView.Item(i)("So_lop_dukien_mo") > 0 Then
                         stQuery = "SELECT DISTINCT Khoa_hoc FROM STU_Lop a" _
                             & " INNER JOIN PLAN_ChuongTrinhDaoTaoChiTiet b ON a.ID_dt=b.ID_dt" _
                             & " WHERE ID_mon=" & dvView.Item(i)("ID_mon")
@@ -113,7 +114,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
                                 strKhoaHoc &= " OR (a.ID_he=" & cmbID_he.SelectedValue & " AND Khoa_hoc=" & dtCTDT.Rows(j)("Khoa_hoc") & " AND Ky_thu=" & Ky_thu(CInt(cmbHoc_ky.Text), cmbNam_hoc.Text, CInt(cmbID_he.SelectedValue), CInt(dtCTDT.Rows(j)("Khoa_hoc"))) & ")"
                             End If
                         Next
-                        strKhoaHoc &= ")"
+                        If strKhoaHoc <> "" Then strKhoaHoc &= ")"
                         stQuery = "SELECT DISTINCT ID_lop FROM STU_Lop a" _
                             & " INNER JOIN PLAN_ChuongTrinhDaoTaoChiTiet b ON a.ID_dt=b.ID_dt" _
                             & " WHERE ID_mon=" & dvView.Item(i)("ID_mon") & strKhoaHoc
@@ -190,14 +191,15 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
                             End If
 
                         Else
-                            ' This branch updates existing classes. Every existing credit class is
-                            ' rewritten once per scope class, so the last scope class's number,
-                            ' name and Nhom_dang_ky are what remain. A scope link is added for
-                            ' each pair of class and scope class.
+                            ' This branch updates existing classes. Each existing credit class is
+                            ' rewritten with the number, name and Nhom_dang_ky of the scope class
+                            ' at the same position, and a scope link is added for that pair of
+                            ' class and scope class.
                             For j As Integer = 0 To dtPhamVi.Rows.Count - 1
                                 Dim stSql As String = "SELECT * FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=" & dtMonTC.Rows(0)("ID_mon_tc")
                                 Dim dtLTC_TC As DataTable = Dm.LoadDanhMuc(stSql)
                                 For k As Integer = 0 To dtLTC_TC.Rows.Count - 1
+                                    If k <> j Then Continue For
                                     Dim ESSLTC As New ESSLopTinChi
                                     ESSLTC.ID_mon_tc = dtMonTC.Rows(0)("ID_mon_tc")
                                     ESSLTC.ID_lop_lt = 0
@@ -229,6 +231,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
                 Thongbao("Tạo lớp tín chỉ tự động thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -238,7 +241,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             ' This is a prefix match on course name or code, with quotes doubled for the filter
             ' literal.
             dv.RowFilter = "Ten_mon LIKE '" & txtSearch.Text.Trim.Replace("'", "''") & "%' OR Ky_hieu LIKE '" & txtSearch.Text.Trim.Replace("'", "''") & "%' "
-            fg.DataSource = dv.ToTable
+            fg.DataSource = dv
         Catch ex As Exception
         End Try
     End Sub
@@ -247,11 +250,11 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
         Try
             Dim dv As New DataView
             dv = CType(fg.DataSource, DataView)
-            dv.Table.Columns.Add("So_sv_lop", GetType(Integer))
+            If Not dv.Table.Columns.Contains("So_sv_lop") Then dv.Table.Columns.Add("So_sv_lop", GetType(Integer))
             For j As Integer = 0 To dv.Count - 1
-                ' Rows with an empty planned count keep So_sv_lop null, and none of the band
+                ' Rows with an empty or zero planned count keep So_sv_lop null, and none of the band
                 ' filters below counts them.
-                If dv.Item(j)("So_lop_dukien_mo").ToString <> "" Then
+                If dv.Item(j)("So_lop_dukien_mo").ToString <> "" AndAlso CDbl(dv.Item(j)("So_lop_dukien_mo")) <> 0 Then
                     ' 150 students over 3 classes gives 50, which lands in the middle band.
                     dv.Item(j)("So_sv_lop") = dv.Item(j)("Tong_so_du_dk") / dv.Item(j)("So_lop_dukien_mo")
                 End If
