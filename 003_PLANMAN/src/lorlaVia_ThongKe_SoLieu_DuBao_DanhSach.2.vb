@@ -246,7 +246,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
                             dtTK.Rows(j)(Khoa_hoc.ToString & "so_sv_n2_cai_thien") = ConvertInt(dtTK.Rows(j)(Khoa_hoc.ToString & "so_sv_n2_cai_thien")) + ConvertInt(dv(i)("so_sv_cai_thien2"))
 
 
-                            dtTK.Rows(j)("Tong_so") = CInt(dtTK.Rows(j)(Khoa_hoc.ToString & "_so_sv_chua_dk")) + CInt(dtTK.Rows(j)(Khoa_hoc.ToString & "_so_sv_hoc_lai")) + CInt(dtTK.Rows(j)(Khoa_hoc.ToString & "_so_sv_n2_chua_dk")) + CInt(dtTK.Rows(j)(Khoa_hoc.ToString & "_so_sv_n2_hoc_lai")) + ConvertInt(dtTK.Rows(j)("Tong_so"))
+                            dtTK.Rows(j)("Tong_so") = ConvertInt(dv(i)("so_sv_chua_dk")) + ConvertInt(dv(i)("so_sv_hoc_lai")) + ConvertInt(dv(i)("so_sv_chua_dk2")) + ConvertInt(dv(i)("so_sv_hoc_lai2")) + ConvertInt(dtTK.Rows(j)("Tong_so"))
 
                             dtTK.Rows(j)("So_lop_sinh_hoat") = ConvertInt(dtTK.Rows(j)("So_lop_sinh_hoat")) + ConvertInt(dv(i)("So_lop_sinh_hoat"))
                             ' Class names from merged rows are joined with commas in the order the
@@ -267,7 +267,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
             grdChiTiet.DataSource = dv
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -329,8 +329,8 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
             ' entry becomes term 1.
             If optCTDT.Checked Then
                 Dim lopBS As New ESS.Bussines.Lop_BLL(gobjUser.dsID_lop, 0, 1, 1)
-                Dim ky As Integer = mdlCommon.Ky_thu(cmbHoc_ky.Text, cmbNam_hoc.Text, cmbID_he.SelectedValue, 47)
-                Dim dt As DataTable = _BLL.ThongkeTheoCTDT_Nganh1(ky, cmbID_he.SelectedValue, cmbID_khoa.SelectedValue, 47, cmbID_nganh.SelectedValue, cmbID_chuyen_nganh.SelectedValue)
+                Dim ky As Integer = mdlCommon.Ky_thu(cmbHoc_ky.Text, cmbNam_hoc.Text, cmbID_he.SelectedValue, cmbTu_khoa_hoc.SelectedValue)
+                Dim dt As DataTable = _BLL.ThongkeTheoCTDT_Nganh1(ky, cmbID_he.SelectedValue, cmbID_khoa.SelectedValue, cmbTu_khoa_hoc.SelectedValue, cmbID_nganh.SelectedValue, cmbID_chuyen_nganh.SelectedValue)
                 ' Hoc_lai and Hoc_vuot start at 0 and Tong copies so_sv, so the total equals the
                 ' student count until other counts change it.
                 dt.Columns.Add("Hoc_lai", GetType(Integer))
@@ -358,6 +358,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
             Cursor = Cursors.Default
             Thongbao("Đã thống kê xong số liệu", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
