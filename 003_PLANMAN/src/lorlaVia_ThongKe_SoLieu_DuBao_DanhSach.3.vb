@@ -153,7 +153,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
         If Not activeRow Is Nothing Then
             mID_mon = activeRow.Cells("ID_mon").Value
             mSo_tin_chi = activeRow.Cells("So_tin_chi").Value
-            mLy_thuyet = activeRow.Cells("Ly_thuet").Value
+            mLy_thuyet = activeRow.Cells("Ly_thuyet").Value
             mThuc_hanh = activeRow.Cells("Thuc_hanh").Value
             mHe_so = activeRow.Cells("He_so").Value
             mSo_sv_min = activeRow.Cells("So_sv_min").Value
@@ -171,14 +171,16 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
             If Loader Then
                 Dim clsDanhMuc As New ESS.Bussines.DanhMuc_Bussines
                 Dim dt As New DataTable
-                ' Returns only when all three are blank. If just the term is blank, CInt below
-                ' raises and the Catch reports it.
+                ' Returns only when all three are blank. If just the term is blank, the round
+                ' list is left as it is.
                 If cmbID_he.Text.Trim = "" And cmbHoc_ky.Text.Trim = "" And cmbNam_hoc.Text.Trim = "" Then Exit Sub
-                ' Apostrophes in the school year are doubled so it stays a single SQL string
-                ' literal.
-                Dim stSQL As String = "SELECT ID, N'Đợt '+convert(nvarchar,Dot_dang_ky) AS Ten_dot_dk FROM PLAN_QUYDINH_HOCSOM WHERE ID_he=" & cmbID_he.SelectedValue & " AND Hoc_ky=" & CInt(cmbHoc_ky.Text.Trim) & " AND Nam_hoc='" & cmbNam_hoc.Text.Trim.Replace("'", "''") & "'"
-                dt = clsDanhMuc.DanhMuc_Load(stSQL)
-                FillCombo(cmbDot_dang_ky, dt)
+                If cmbHoc_ky.Text.Trim <> "" Then
+                    ' Apostrophes in the school year are doubled so it stays a single SQL string
+                    ' literal.
+                    Dim stSQL As String = "SELECT ID, N'Đợt '+convert(nvarchar,Dot_dang_ky) AS Ten_dot_dk FROM PLAN_QUYDINH_HOCSOM WHERE ID_he=" & cmbID_he.SelectedValue & " AND Hoc_ky=" & CInt(cmbHoc_ky.Text.Trim) & " AND Nam_hoc='" & cmbNam_hoc.Text.Trim.Replace("'", "''") & "'"
+                    dt = clsDanhMuc.DanhMuc_Load(stSQL)
+                    FillCombo(cmbDot_dang_ky, dt)
+                End If
                 ' Filling the class list with Loader False keeps cmbID_lop_SelectedIndexChanged
                 ' and the other guarded handlers from running during the refill.
                 Loader = False
@@ -193,15 +195,15 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
                 dtKHDistinct.Sort = "Khoa_hoc"
                 ' Separate copies let the from and to lists keep different selections, because
                 ' lists bound to one table share a position.
-                Dim dtTuKH As DataTable = dtKHDistinct.Table.Copy
-                Dim dtDenKH As DataTable = dtKHDistinct.Table.Copy
+                Dim dtTuKH As DataTable = dtKHDistinct.ToTable
+                Dim dtDenKH As DataTable = dtKHDistinct.ToTable
                 If dtTuKH.Rows.Count > 0 Then
                     ' The default range spans the first and last cohort rows. With no cohorts, the
                     ' previous _tu_khoa and _den_khoa stay as they were.
                     _tu_khoa = dtTuKH.Rows(0).Item("Khoa_hoc")
                     _den_khoa = dtTuKH.Rows(dtTuKH.Rows.Count - 1).Item("Khoa_hoc")
                 End If
-                FillCombo(cmbTu_khoa_hoc, dtKHDistinct.Table)
+                FillCombo(cmbTu_khoa_hoc, dtKHDistinct.ToTable)
                 FillCombo(cmbTu_khoa, dtTuKH)
                 FillCombo(cmbDen_khoa, dtDenKH)
             End If
