@@ -8,7 +8,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
 
     Private Sub btnChiTiet_Click(sender As System.Object, e As System.EventArgs) Handles btnChiTiet.Click
         Try
-            Dim _dt As DataTable = fg.DataSource
+            Dim _dt As DataTable = CType(fg.DataSource, DataView).ToTable
             Dim _idx As Integer = fg.RowSel
             Dim _idxCol As Integer = fg.ColSel
             Dim _sql As String
@@ -22,6 +22,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
             _frmChiTiet.ReLoad(dt)
             _frmChiTiet.ShowDialog()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -97,7 +98,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
                 Thongbao("Tạo lớp tín chỉ tự động thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -109,9 +110,9 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
             ' Quotes are doubled so a search term with an apostrophe stays a valid filter literal.
             ' The trailing % makes this a prefix match on either name or symbol.
             _dv.RowFilter = "Ten_mon LIKE '" + txtSearch.Text.Trim.Replace("'", "''") + "%' OR Ky_hieu LIKE '" + txtSearch.Text.Trim.Replace("'", "''") + "%' "
-            ' The matching rows are copied into a new table, so after a search the grid is bound
-            ' to that copy rather than to the original view.
-            fg.DataSource = _dv.ToTable
+            ' The grid stays bound to the filtered view, so later searches and other actions
+            ' still work on the original view.
+            fg.DataSource = _dv
         Catch ex As Exception
 
         End Try
@@ -128,7 +129,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
                 _dv.Table.Columns.Add("So_sv_lop", GetType(System.Int32))
             End If
             For i = 0 To _dv.Count - 1
-                If _dv(i)("So_lop_dukien_mo").ToString <> "" Then
+                If _dv(i)("So_lop_dukien_mo").ToString <> "" AndAlso _dv(i)("Tong_so_du_dk").ToString <> "" AndAlso _dv(i)("So_lop_dukien_mo") <> 0 Then
                     ' This is the average class size. For example, 130 expected students over 2
                     ' classes gives 65, which falls in the 50 to 80 band below.
                     _dv(i)("So_sv_lop") = _dv(i)("Tong_so_du_dk") / _dv(i)("So_lop_dukien_mo")
@@ -185,12 +186,12 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
             For i As Integer = 0 To _dv.Count - 1
                 ' Rows are matched on term, subject and credit count, with one UPDATE per row in
                 ' the current view.
-                _sql = "UPDATE PLAN_ThongKeSoLieuDuBao_Duỵet SET So_giang_vien_dang_ky=" & _dv(i)("So_giang_vien_dang_ky") & " WHERE Ky_dang_ky=" & _dv(i)("Ky_dang_ky") & " AND ID_mon= " & _dv(i)("ID_mon") & " AND So_tin_chi=" & _dv(i)("So_tin_chi")
+                _sql = "UPDATE PLAN_ThongKeSoLieuDuBao_Duỵet SET So_giang_vien_dang_ky=" & If(IsDBNull(_dv(i)("So_giang_vien_dang_ky")), "NULL", _dv(i)("So_giang_vien_dang_ky").ToString) & " WHERE Ky_dang_ky=" & _dv(i)("Ky_dang_ky") & " AND ID_mon= " & _dv(i)("ID_mon") & " AND So_tin_chi=" & _dv(i)("So_tin_chi")
                 _db.Execute(_sql)
             Next
             Thongbao("Cập nhật thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -222,6 +223,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
                 _db.Execute(_sql)
             Next
             Thongbao("Cập nhật thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            cmdCapNhat.Enabled = True
         Catch ex As Exception
 
         End Try
