@@ -69,6 +69,9 @@ Public Class lorlaVia_ToChucThiAddEdit
         If mdr("Ghi_chu").ToString() <> "" Then
             txtGhiChu.Text = mdr("Ghi_chu").ToString()
         End If
+        If mEdit AndAlso mdr("So_phong_thi").ToString() <> "" Then
+            txtSoPhong.Value = CDec(mdr("So_phong_thi").ToString())
+        End If
 
     End Sub
 
@@ -170,7 +173,7 @@ Public Class lorlaVia_ToChucThiAddEdit
                 params(21) = New SqlClient.SqlParameter("@Ngay_dong_tui", DBNull.Value)
                 params(22) = New SqlClient.SqlParameter("@Ngay_gia_han_nhap_diem", DBNull.Value)
                 ' An empty or null ID_dot_thi in the source row is sent as 0.
-                If String.IsNullOrEmpty(mdr("ID_dot_thi").ToString) Then
+                If IsNothing(mdr) OrElse String.IsNullOrEmpty(mdr("ID_dot_thi").ToString) Then
                     params(23) = New SqlClient.SqlParameter("@ID_dot_thi", 0)
                 Else
                     params(23) = New SqlClient.SqlParameter("@ID_dot_thi", mdr("ID_dot_thi"))
@@ -218,7 +221,7 @@ Public Class lorlaVia_ToChucThiAddEdit
     End Sub
 
     Private Sub FillDot()
-        ' Errors are swallowed, so luKyDangKy keeps whatever list it had before.
+        ' On error the list and the selection of luKyDangKy are cleared and the message is shown.
         Try
             Dim db As DataTable
             Dim strSQL As String
@@ -249,6 +252,9 @@ Public Class lorlaVia_ToChucThiAddEdit
 
             luKyDangKy.Properties.DataSource = db
         Catch ex As Exception
+            luKyDangKy.Properties.DataSource = Nothing
+            luKyDangKy.EditValue = Nothing
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
