@@ -184,7 +184,7 @@ Public Class lorlaVia_ToChucThiChonPhong
                         cls.ToChucThiChiTiet_NienChe_Insert(mID_thi, 0, 0, "")
                         Thongbao("Đã tổ chức thi thành công !", MsgBoxStyle.Information, "Thông báo !", ContentAlignment.MiddleCenter)
                     Else
-                        ESSConnect.Connect.Execute("DELETE FROM Mark_ToChucThi_NC WHERE ID_thi = " & mID_thi)
+                        ESSConnect.Connect.Execute("DELETE FROM MARK_ToChucThi_NienChe WHERE ID_thi = " & mID_thi)
                     End If
 
                     dv.RowFilter = "1=1"
@@ -348,7 +348,7 @@ Public Class lorlaVia_ToChucThiChonPhong
                     End If
                     ' This drops the leading comma. For example, ", P1(A), P2(B)" becomes " P1(A),
                     ' P2(B)", which keeps one leading space.
-                    dr("Phong_thi") = mTenPhong.ToString.Substring(1)
+                    dr("Phong_thi") = If(mTenPhong.Length > 0, mTenPhong.Substring(1), "")
                     dt.Rows.Add(dr)
                 Next
             End If
