@@ -21,7 +21,8 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
             Dim fieldName As String = e.Column.FieldName
             Dim ID_ds_thi As Integer = grvDanhSachChiTiet.GetDataRow(rowHandle)("ID_ds_thi")
             ' Each editable column follows the same pattern: confirm, write only that column for
-            ' this ID_ds_thi, or restore previousCellValue if the user answers No.
+            ' this ID_ds_thi, or restore previousCellValue if the user answers No (or, for the
+            ' candidate type, clears the cell).
             If e.Column.FieldName = "Ghi_chu_thi" And isUpdatingCellValue = False Then
                 Dim tra As DialogResult = MessageBox.Show("Xác nhận cập nhật ghi chú thi cho thí sinh này ?", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If tra = DialogResult.Yes Then
@@ -50,7 +51,7 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
             End If
             If e.Column.FieldName = "ID_loai_doi_tuong_thi" And isUpdatingCellValue = False Then
                 Dim tra As DialogResult = MessageBox.Show("Xác nhận cập nhật đối tượng thi cho thí sinh này ?", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                If tra = DialogResult.Yes Then
+                If tra = DialogResult.Yes AndAlso IsNumeric(grvDanhSachChiTiet.GetDataRow(rowHandle)("ID_loai_doi_tuong_thi").ToString) Then
                     Dim ID_loai_doi_tuong_thi As Integer = grvDanhSachChiTiet.GetDataRow(rowHandle)("ID_loai_doi_tuong_thi").ToString
                     Dim arg(0) As SqlClient.SqlParameter
                     arg(0) = New SqlClient.SqlParameter("@ID_loai_doi_tuong_thi", ID_loai_doi_tuong_thi)
