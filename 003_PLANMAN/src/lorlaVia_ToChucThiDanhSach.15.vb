@@ -123,7 +123,7 @@ And ID_mon = {r("ID_mon")} And ID_sv IN
                                                         "inner join PLAN_MonTinChi_TC mtc ON a.ID_mon=mtc.ID_mon and ltc.ID_mon_tc=mtc.ID_mon_tc " &
                                                         "where ID_loai_doi_tuong_thi=0 and ds.Hoc_phi_theo_hoc_phan>0 and ds.Chot_hp=1 and ds.Locked_DuocThu=1 and Hoc_lai>0 and a.ID_thi=" & r("ID_thi").ToString() & ")", False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
                     Catch ex As Exception
-
+                        Throw
                     End Try
                 End If
                 Dim dtTemp As DataTable = ESSConnect.Connect.SelectTable("select distinct ID_ds_thi, b.ID_sv, Ghi_chu_thi from " &
