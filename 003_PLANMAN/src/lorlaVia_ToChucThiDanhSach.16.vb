@@ -281,8 +281,8 @@ WHERE b.ID_phong_thi = {0}" & IIf(tgInLocBoSinhVienGhiChuThi.Checked, " AND ISNU
                     Dim workSheet As Worksheet = temp_Book.Worksheets(0)
                     ' By this point Ten_lop already holds the joined class list. The sheet is
                     ' named from that list plus the room number, or from room number and subject
-                    ' when the room returned no candidates.
-                    workSheet.Name = IIf(tblThiChinh.Rows.Count > 0, tblThiChinh.Rows(0).Item("Ten_lop") & "-" & rowPhong("So_phong"), rowPhong("So_phong") & "-" & rowPhong("Ten_mon"))
+                    ' when the room returned no candidates, cut to a valid name no other sheet has.
+                    workSheet.Name = TenSheetHopLe(xlsBook, IIf(tblThiChinh.Rows.Count > 0, tblThiChinh.Rows(0).Item("Ten_lop") & "-" & rowPhong("So_phong"), rowPhong("So_phong") & "-" & rowPhong("Ten_mon")))
 
                     ' Copies the sheet into the output book before the scratch workbook is
                     ' reloaded for the next room.
