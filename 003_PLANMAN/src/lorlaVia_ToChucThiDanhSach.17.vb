@@ -182,46 +182,47 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
             ' Without a numeric round id the report quietly does nothing, because the id is placed
             ' directly into the SQL.
             If Not IsNumeric(luDot.EditValue) Then Return
-            Dim frm As New frmChon_TuNgayDenNgay
-            frm.ShowDialog()
-            ' Tag is read as a Boolean. Printing goes ahead only when it converts to True, and an
-            ' unset Tag counts as False.
-            If frm.Tag Then
-                SplashScreenManager.ShowForm(Me, GetType(waitForm), False, False, False)
-                SplashScreenManager.Default.SetWaitFormDescription("Đang khởi tạo dữ liệu...")
-                ' Every student linked to a subject in the selected round is matched with the
-                ' lecturer of their credit class. The outer LEFT JOIN keeps barred students who
-                ' have no match, and their Ho_ten is then NULL.
-                Dim sql As String = "WITH ttTinChi AS ( " & vbNewLine &
-                    "  SELECT DISTINCT c.ID_sv, c.ID_lop_tc, b.ID_mon, d.Ten_lop_hp, f.Ho_ten " & vbNewLine &
-                    "  FROM TCT_DotThi a JOIN " & vbNewLine &
-                    "  TCT_DotThi_Mon b ON a.ID_dot_thi = b.ID_dot_thi JOIN " & vbNewLine &
-                    "  STU_DanhSachLopTinChi c ON b.ID_lop_tc = c.ID_lop_tc JOIN " & vbNewLine &
-                    "  PLAN_LopTinChi_TC d ON c.ID_lop_tc = d.ID_lop_tc JOIN " & vbNewLine &
-                    "  PLAN_MonTinChi_TC e ON d.ID_mon_tc = e.ID_mon_tc JOIN " & vbNewLine &
-                    "  PLAN_GiaoVien f ON f.ID_cb = d.GiangVienPTHPId " & vbNewLine &
-                    String.Format("  WHERE a.ID_dot_thi = {0}", luDot.EditValue) & vbNewLine &
-                    ") " & vbNewLine &
-                    "SELECT d.Ma_sv, dbo.getHODEM(d.Ho_ten) as Ho_dem, dbo.getName(d.Ho_ten) Ten, f.Ten_lop, " & vbNewLine &
-                    "mh.Ky_hieu, mh.Ten_mon, Ten_lop_hp, b.Ngay_thi, c.Ghi_chu_thi, ttTinChi.Ho_ten " & vbNewLine &
-                    "FROM MARK_TochucThi_TC a JOIN " & vbNewLine &
-                    "MARK_ToChucThiPhong_TC b ON a.ID_thi = b.ID_thi_main JOIN " & vbNewLine &
-                    "MARK_TochucThiChiTiet_TC c ON b.ID_phong_thi = c.ID_phong_thi JOIN " & vbNewLine &
-                    "STU_HoSoSinhVien d ON c.ID_sv = d.ID_sv JOIN " & vbNewLine &
-                    "STU_DanhSach e ON e.ID_sv = d.ID_sv JOIN " & vbNewLine &
-                    "STU_Lop f ON e.ID_lop = f.ID_lop JOIN " & vbNewLine &
-                    "dmMonHoc mh On a.ID_mon = mh.ID_mon LEFT JOIN " & vbNewLine &
-                    "ttTinChi ON c.ID_sv = ttTinChi.ID_sv AND a.ID_mon = ttTinChi.ID_mon " & vbNewLine &
-                    String.Format("WHERE CONVERT(date,a.Ngay_thi) BETWEEN '{0}' AND '{1}' AND a.ID_dot_thi = {2} AND ISNULL(c.Ghi_chu_thi,'') <> '' ", ConvertDateToStringSql(frm.Tu_ngay), ConvertDateToStringSql(frm.Den_ngay), luDot.EditValue) & vbNewLine &
-                    "ORDER BY a.Ngay_thi, mh.Ky_hieu, f.Ten_lop, ttTinChi.Ho_ten"
-                Dim dt As DataTable = Connect.SelectTable(sql, False, CacheConnect.CacheExpiryTime.FiveMinutes)
-                mdlCommon.AddTieuDe(dt, "")
-                mdlCommon.AddTieuDe(dt, "Tieu_de1", $"DANH SÁCH SINH VIÊN KHÔNG ĐỦ ĐIỀU KIỆN DỰ THI- TỪ NGÀY {frm.Tu_ngay.ToString("dd/MM/yyyy")} ĐẾN NGÀY {frm.Den_ngay.ToString("dd/MM/yyyy")} ĐỢT {luDot.GetSelectedDataRow()("Dot_thi")}")
-                mdlCommon.AddTieuDe(dt, "Tieu_de2", $"HỌC KỲ {luHocKy.Text} NĂM HỌC {luNamHoc.Text}")
-                SplashScreenManager.CloseForm(False)
-                Dim rpt As New rptVELVORIA_DanhSachCamThi(dt)
-                mdlCommon.PrintXtraReport(rpt)
-            End If
+            Using frm As New frmChon_TuNgayDenNgay
+                frm.ShowDialog()
+                ' Tag is read as a Boolean. Printing goes ahead only when it converts to True, and an
+                ' unset Tag counts as False.
+                If frm.Tag Then
+                    SplashScreenManager.ShowForm(Me, GetType(waitForm), False, False, False)
+                    SplashScreenManager.Default.SetWaitFormDescription("Đang khởi tạo dữ liệu...")
+                    ' Every student linked to a subject in the selected round is matched with the
+                    ' lecturer of their credit class. The outer LEFT JOIN keeps barred students who
+                    ' have no match, and their Ho_ten is then NULL.
+                    Dim sql As String = "WITH ttTinChi AS ( " & vbNewLine &
+                        "  SELECT DISTINCT c.ID_sv, c.ID_lop_tc, b.ID_mon, d.Ten_lop_hp, f.Ho_ten " & vbNewLine &
+                        "  FROM TCT_DotThi a JOIN " & vbNewLine &
+                        "  TCT_DotThi_Mon b ON a.ID_dot_thi = b.ID_dot_thi JOIN " & vbNewLine &
+                        "  STU_DanhSachLopTinChi c ON b.ID_lop_tc = c.ID_lop_tc JOIN " & vbNewLine &
+                        "  PLAN_LopTinChi_TC d ON c.ID_lop_tc = d.ID_lop_tc JOIN " & vbNewLine &
+                        "  PLAN_MonTinChi_TC e ON d.ID_mon_tc = e.ID_mon_tc JOIN " & vbNewLine &
+                        "  PLAN_GiaoVien f ON f.ID_cb = d.GiangVienPTHPId " & vbNewLine &
+                        String.Format("  WHERE a.ID_dot_thi = {0}", luDot.EditValue) & vbNewLine &
+                        ") " & vbNewLine &
+                        "SELECT d.Ma_sv, dbo.getHODEM(d.Ho_ten) as Ho_dem, dbo.getName(d.Ho_ten) Ten, f.Ten_lop, " & vbNewLine &
+                        "mh.Ky_hieu, mh.Ten_mon, Ten_lop_hp, b.Ngay_thi, c.Ghi_chu_thi, ttTinChi.Ho_ten " & vbNewLine &
+                        "FROM MARK_TochucThi_TC a JOIN " & vbNewLine &
+                        "MARK_ToChucThiPhong_TC b ON a.ID_thi = b.ID_thi_main JOIN " & vbNewLine &
+                        "MARK_TochucThiChiTiet_TC c ON b.ID_phong_thi = c.ID_phong_thi JOIN " & vbNewLine &
+                        "STU_HoSoSinhVien d ON c.ID_sv = d.ID_sv JOIN " & vbNewLine &
+                        "STU_DanhSach e ON e.ID_sv = d.ID_sv JOIN " & vbNewLine &
+                        "STU_Lop f ON e.ID_lop = f.ID_lop JOIN " & vbNewLine &
+                        "dmMonHoc mh On a.ID_mon = mh.ID_mon LEFT JOIN " & vbNewLine &
+                        "ttTinChi ON c.ID_sv = ttTinChi.ID_sv AND a.ID_mon = ttTinChi.ID_mon " & vbNewLine &
+                        String.Format("WHERE CONVERT(date,a.Ngay_thi) BETWEEN '{0}' AND '{1}' AND a.ID_dot_thi = {2} AND ISNULL(c.Ghi_chu_thi,'') <> '' ", ConvertDateToStringSql(frm.Tu_ngay), ConvertDateToStringSql(frm.Den_ngay), luDot.EditValue) & vbNewLine &
+                        "ORDER BY a.Ngay_thi, mh.Ky_hieu, f.Ten_lop, ttTinChi.Ho_ten"
+                    Dim dt As DataTable = Connect.SelectTable(sql, False, CacheConnect.CacheExpiryTime.FiveMinutes)
+                    mdlCommon.AddTieuDe(dt, "")
+                    mdlCommon.AddTieuDe(dt, "Tieu_de1", $"DANH SÁCH SINH VIÊN KHÔNG ĐỦ ĐIỀU KIỆN DỰ THI- TỪ NGÀY {frm.Tu_ngay.ToString("dd/MM/yyyy")} ĐẾN NGÀY {frm.Den_ngay.ToString("dd/MM/yyyy")} ĐỢT {luDot.GetSelectedDataRow()("Dot_thi")}")
+                    mdlCommon.AddTieuDe(dt, "Tieu_de2", $"HỌC KỲ {luHocKy.Text} NĂM HỌC {luNamHoc.Text}")
+                    SplashScreenManager.CloseForm(False)
+                    Dim rpt As New rptVELVORIA_DanhSachCamThi(dt)
+                    mdlCommon.PrintXtraReport(rpt)
+                End If
+            End Using
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
