@@ -53,6 +53,7 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
             ' either of them.
             luHocKy_EditValueChanged(Nothing, Nothing)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
