@@ -213,7 +213,7 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
                         End If
                         If dt.Columns.Contains("Nam_hoc_diem") Then
                             If Not String.IsNullOrEmpty(row("Nam_hoc_diem").ToString) AndAlso IsNienKhoa(row("Nam_hoc_diem").ToString()) Then
-                                m_Nam_hoc_diem = CInt(row("Nam_hoc_diem").ToString)
+                                m_Nam_hoc_diem = row("Nam_hoc_diem").ToString
                             End If
                         End If
                         If dt.Columns.Contains("Dot_hoc_diem") Then
