@@ -34,7 +34,7 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
                         ' The cohort name is placed inside a SQL string literal, so its single
                         ' quotes are doubled. Rows are sorted by the candidate number converted to
                         ' an integer, so "10" comes after "9".
-                        Dim dtData As DataTable = ESSConnect.Connect.SelectTable("SELECT a.Hoc_ky, a.Nam_hoc, CONCAT(N'DANH SÁCH THI HỌC KỲ ', a.Hoc_ky, N' NĂM HỌC ', a.Nam_hoc, N'KHÓA " & khoaHoc.Replace("'", "''") & "' ) AS Tieu_de, e.Ky_hieu, e.Ten_mon, a.Lan_thi, f.So_phong, b.Ngay_thi, b.Gio_thi, 
+                        Dim dtData As DataTable = ESSConnect.Connect.SelectTable("SELECT a.Hoc_ky, a.Nam_hoc, CONCAT(N'DANH SÁCH THI HỌC KỲ ', a.Hoc_ky, N' NĂM HỌC ', a.Nam_hoc, N' KHÓA " & khoaHoc.Replace("'", "''") & "' ) AS Tieu_de, e.Ky_hieu, e.Ten_mon, a.Lan_thi, f.So_phong, b.Ngay_thi, b.Gio_thi, 
 c.So_bao_danh, c.Ghi_chu_thi, d.Ma_sv, dbo.getHODEM(d.Ho_ten) As Ho_dem, dbo.getName(d.Ho_ten) As Ten, d.Ho_ten, d.Ngay_sinh, 
 ISNULL((SELECT TOP 1 So_tin_chi FROM PLAN_MonTinChi_TC WHERE ID_mon = a.ID_mon AND Ky_dang_ky = a.Ky_dang_ky),0) AS So_tin_chi, l.Ten_lop, 
 ISNULL(gv1.Ho_ten,'......................') AS Ho_ten_cb_coi_thi1, 
@@ -114,7 +114,7 @@ WHERE b.ID_phong_thi = " & CInt(row("ID_phong_thi")) & " " & vbCrLf &
                 Next
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
