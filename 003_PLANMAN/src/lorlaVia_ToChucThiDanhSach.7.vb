@@ -85,9 +85,9 @@ WHERE b.Hoc_ky_TP = " & luHocKy.EditValue & " AND b.Nam_hoc_TP = '" & luNamHoc.T
                         If dtHocPhi.Rows.Count = 0 Then GoTo Halt
 
                     Catch ex As Exception
-                        ' A failed dated query exits the whole handler. Remaining subjects are
-                        ' skipped, and Finally closes the splash without the completion message.
-                        Return
+                        ' A failed dated query ends the whole scan with its error message.
+                        ' Remaining subjects are skipped, and Finally closes the splash.
+                        Throw
                     End Try
                 End If
 Halt:
@@ -183,7 +183,7 @@ And ID_mon = {3} And ID_sv IN
                         ' every retake student in the exam is marked NHPHL.
                         If dtNgoaiLeTheongay.Rows.Count = 0 Then GoTo Halt1
                     Catch ex As Exception
-                        Return
+                        Throw
                     End Try
                 End If
 Halt1:
@@ -211,9 +211,10 @@ Halt1:
                         Dim ghichuThiCu = dtNgoaiLeMarkname.Select("ID_sv = '" & rr("ID_sv") & "'")
                         If ghichuThiCu.Length > 0 Then
                             ' Any existing NHPHL is stripped before appending, so repeated runs
-                            ' keep a single marker. For example, "NHP,NHPHL" becomes "NHP," and
+                            ' keep a single marker. For example, "NHP,NHPHL" becomes "NHP" and
                             ' then "NHP,NHPHL" again.
-                            messNghi = ghichuThiCu(0)("Ghi_chu_thi").ToString().Replace("NHPHL", "") & "NHPHL"
+                            messNghi = ghichuThiCu(0)("Ghi_chu_thi").ToString().Replace("NHPHL", "").TrimEnd(","c, " "c)
+                            messNghi = If(messNghi = "", "NHPHL", messNghi & ",NHPHL")
                         Else
                             messNghi = "NHPHL"
                         End If
