@@ -88,9 +88,10 @@ WHERE b.Hoc_ky_TP = " & luHocKy.EditValue & " AND b.Nam_hoc_TP = '" & luNamHoc.T
             If hRs = vbNo Then
                 Return
             End If
-            ' The prompt defaults to today as dd/MM/yyyy. Cancel returns an empty string, which
-            ' fails IsDate and stops here.
-            Dim vDate As String = InputBox("Nhập ngày cần lấy thông tin học phí", "Nhập", DateTime.Now.ToString("dd/MM/yyyy"))
+            ' The prompt defaults to today in the culture's short date form, which IsDate and CDate
+            ' read back as the same day. Cancel returns an empty string, which fails IsDate and
+            ' stops here.
+            Dim vDate As String = InputBox("Nhập ngày cần lấy thông tin học phí", "Nhập", DateTime.Now.ToShortDateString())
             If Not IsDate(vDate) Then
                 Return
             End If
@@ -123,9 +124,9 @@ And ID_mon = {3} And ID_sv IN
    WHERE ID_thi = " & mRow("ID_thi") & vbNewLine &
 ")")
                 Else
-                    ' If the dated query fails, Return ends the whole scan with no message.
-                    ' Subjects already processed keep their new notes, and later subjects are not
-                    ' touched.
+                    ' If the dated query fails, the error is passed on and the whole scan ends with
+                    ' its message. Subjects already processed keep their new notes, and later
+                    ' subjects are not touched.
                     Try
                         dtHocPhi = Connect.SelectTable(String.Format("Select * FROM ACC_TongHopCongNoHocPhiTheoNgay WHERE Ngay_tong_hop = '{0}' AND ID_sv In ", CDate(vDate).ToString("yyyy-MM-dd")) & vbNewLine &
 "( 
@@ -133,7 +134,7 @@ And ID_mon = {3} And ID_sv IN
    WHERE ID_thi = " & mRow("ID_thi") & vbNewLine &
 ")")
                     Catch ex As Exception
-                        Return
+                        Throw
                     End Try
 
                 End If
