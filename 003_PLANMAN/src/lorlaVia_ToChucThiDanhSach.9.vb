@@ -90,7 +90,7 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
     ''' <summary>
     ''' Shared by the semester and year lookups. It does nothing until mLoad is set. Any failure,
     ''' such as an empty semester making CInt throw, leaves the round list and the globals unchanged
-    ''' and shows no message.
+    ''' and shows the error message.
     ''' </summary>
     Private Sub luHocKy_EditValueChanged(sender As Object, e As EventArgs) Handles luHocKy.EditValueChanged, luNamHoc.EditValueChanged
         Try
@@ -116,7 +116,7 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
                 getGlobalNamHoc = luNamHoc.EditValue
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
