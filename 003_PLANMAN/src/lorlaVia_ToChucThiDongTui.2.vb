@@ -35,7 +35,7 @@ Partial Public Class lorlaVia_ToChucThiDongTui
             mLoad = True
             Call luHocKy_EditValueChanged(Nothing, Nothing)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub LoadDanhSachMon()
