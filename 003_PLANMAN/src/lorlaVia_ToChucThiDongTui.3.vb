@@ -216,7 +216,7 @@ Partial Public Class lorlaVia_ToChucThiDongTui
                 getGlobalNamHoc = luNamHoc.EditValue
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -267,7 +267,7 @@ Partial Public Class lorlaVia_ToChucThiDongTui
                     ' Tien_to_tui.
                     db.Execute("UPDATE MARK_TochucThi_TC SET Tien_to_tui=N'',Can_bo_lap_phach=N'" & Replace(gobjUser.FullName, "'", "''") & "', Ngay_dong_tui= Getdate() WHERE ID_thi=" & ID_thi)
 
-                    Dim sSQLSave As String = "Lập phách cho môn " & CType(grvDanhSach.GetFocusedRowCellValue("Ten_mon"), Object).ToString & "|" & CType(grvDanhSach.GetFocusedRowCellValue("Ky_hieu"), Object).ToString & " -Lần thi " & CType(grvDanhSach.GetFocusedRowCellValue("Lan_thi"), Object).ToString & " -HK " & luHocKy.Text & " -NH " & luNamHoc.Text & " -Túi:" & GetTableList(dvDanhSach.ToTable, "Tui_so") & "; ID_thi=" & ID_thi
+                    Dim sSQLSave As String = "Lập phách cho môn " & CType(grvDanhSach.GetFocusedRowCellValue("Ten_mon"), Object).ToString & "|" & CType(grvDanhSach.GetFocusedRowCellValue("Ky_hieu"), Object).ToString & " -Lần thi " & CType(grvDanhSach.GetFocusedRowCellValue("Lan_thi"), Object).ToString & " -HK " & luHocKy.Text & " -NH " & luNamHoc.Text & " -Túi:" & sDsTui_da_dong & "; ID_thi=" & ID_thi
                     SaveLog(701040, LoaiSuKien.Them, sSQLSave)
                     Thongbao("Đã đóng túi - lập số phách thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     ' Reloads the student list so the new codes and bag numbers show. The handler
