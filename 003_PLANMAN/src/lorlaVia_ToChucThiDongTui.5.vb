@@ -173,13 +173,14 @@ Partial Public Class lorlaVia_ToChucThiDongTui
                                                     & "ORDER BY Tui_so, b.So_bao_danh")
             ' Here the layout is grouped per bag, not per room. The query above has no room filter
             ' and no sort option; it is fixed to bag, then candidate number.
+            objDT.DefaultView.RowFilter = "Tui_so > 0"
             Dim objList As DataTable = objDT.DefaultView.ToTable(True, "Tui_so")
             If objList.Rows.Count > 0 Then
                 Dim XTP As New XtraReport
                 XTP.CreateDocument()
                 For j = 0 To objList.Rows.Count - 1
                     ' Tui_so > 0 leaves out rows with no bag, because clearing a bag sets Tui_so
-                    ' to 0. That distinct value still gets a report built from an empty table.
+                    ' to 0. Such values are already kept out of the distinct bag list above.
                     objDT.DefaultView.RowFilter = "Tui_so > 0  AND Tui_so = " & objList.Rows(j)("Tui_so")
                     ' The bag number goes into the title, so each bag's sheet is labelled, for
                     ' example "... TÚI 3".
@@ -336,8 +337,8 @@ Partial Public Class lorlaVia_ToChucThiDongTui
         Try
             Dim dvDanhSachChiTiet As DataView = grvDanhSachChiTiet.DataSource
             ' Bag filtering only applies once mLoad is set and the text is a number. In any other
-            ' case the filter is removed, so the full list comes back and the caption is left
-            ' unchanged.
+            ' case the filter is removed, so the full list comes back and the caption shows its
+            ' count.
             If mLoad And IsNumeric(cmbTui_thi.Text) Then
                 ' This replaces any RowFilter already on the view, and cmdXoaDongTui relies on
                 ' that filter to limit which rows it clears.
@@ -345,6 +346,7 @@ Partial Public Class lorlaVia_ToChucThiDongTui
                 grvDanhSachChiTiet.ViewCaption = "DANH SÁCH SINH VIÊN: " & dvDanhSachChiTiet.Count
             Else
                 dvDanhSachChiTiet.RowFilter = ""
+                grvDanhSachChiTiet.ViewCaption = "DANH SÁCH SINH VIÊN: " & dvDanhSachChiTiet.Count
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
