@@ -70,7 +70,10 @@ Partial Public Class lorlaVia_ToChucThiDongTui
 
 			Dim thông_báo As String = ""
 			If (data2.Rows.Count > 0) Then
-				Dim txt_length = data.Rows(data2.Rows.Count - 1)("So_bao_danh").ToString.Length
+				Dim txt_length = 0
+				For Each r As System.Data.DataRow In data.Rows
+					txt_length = Math.Max(txt_length, r("So_bao_danh").ToString.Length)
+				Next
 				thông_báo = "Số báo danh gồm " & txt_length & " chữ số"
 			End If
 
@@ -111,7 +114,7 @@ Partial Public Class lorlaVia_ToChucThiDongTui
 				grvDanhSach_SelectionChanged(Nothing, Nothing)
 			End If
 		Catch ex As Exception
-
+			Thongbao(ex.Message)
 		End Try
 	End Sub
 
@@ -136,7 +139,7 @@ Partial Public Class lorlaVia_ToChucThiDongTui
 				grvDanhSach_SelectionChanged(Nothing, Nothing)
 			End If
 		Catch ex As Exception
-
+			Thongbao(ex.Message)
 		End Try
 	End Sub
 
