@@ -30,6 +30,7 @@ Public Class lorlaVia_TongHopDanhSachDangKyDuKien
                 getGlobalNamHoc = CStr(luNamHoc.EditValue)
             End If
         Catch ex As Exception
+            MessageBox.Show("Không tải được danh sách đợt đăng ký: " & ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -50,8 +51,8 @@ Public Class lorlaVia_TongHopDanhSachDangKyDuKien
 
 
     Private Sub btnTongHop_Click(sender As Object, e As EventArgs) Handles btnTongHop.Click
-        ' Any failure, including a non-numeric registration round, is swallowed here. Finally
-        ' still closes the wait form.
+        ' Any failure, including a non-numeric registration round, clears the grid and is reported
+        ' here. Finally still closes the wait form.
         Try
             If IsNumeric(luDotDuKien.EditValue) = False Then
                 MessageBox.Show("Bạn chưa chọn đến đợt dự kiến", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -81,7 +82,10 @@ ORDER BY f.Ma_sv, b.Ten_lop_hp", CInt(luDotDuKien.EditValue), CInt(luDot.EditVal
                 grvDanhSach.ViewCaption = String.Format("CÓ {0} KẾT QUẢ ĐĂNG KÝ DỰ KIẾN", data.Rows.Count)
             End If
         Catch ex As Exception
-
+            grcDanhSach.DataSource = Nothing
+            grvDanhSach.ViewCaption = ""
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+            MessageBox.Show("Không tổng hợp được dữ liệu: " & ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
         End Try
