@@ -79,6 +79,7 @@ WHERE b.Ky_dang_ky = {0} GROUP BY a.ID_mon, a.So_hoc_trinh,a.Ly_thuyet, a.Thuc_h
             End If
             grvDanhSach.BestFitColumns()
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             ' Closes the wait form on both success and failure.
             SplashScreenManager.CloseForm(False)
@@ -188,14 +189,14 @@ WHERE b.Ky_dang_ky = {0} GROUP BY a.ID_mon, a.So_hoc_trinh,a.Ly_thuyet, a.Thuc_h
                                 objDtsls.Ca_hoc = -1
                                 objDtsls.So_tiet_tuan = 0
                                 ' The name is Ky_hieu, "_", a space, then one more than the number
-                                ' of names in DtDTS that contain Ky_hieu & "_". With "ABC_ 1" and
+                                ' of names in DtDTS that start with Ky_hieu & "_". With "ABC_ 1" and
                                 ' "ABC_ 2" already there, the new class is "ABC_ 3".
                                 objDtsls.Ten_lop_hp = dv(i)("Ky_hieu").ToString & "_"
 
                                 Dim elementCount = 0
                                 For Each row As DataRow In DtDTS.Rows
 
-                                    If row("Ten_lop_hp").ToString.Contains(objDtsls.Ten_lop_hp) Then elementCount += 1
+                                    If row("Ten_lop_hp").ToString.StartsWith(objDtsls.Ten_lop_hp, StringComparison.Ordinal) Then elementCount += 1
 
                                 Next
                                 objDtsls.Ten_lop_hp &= " " & elementCount + 1
