@@ -80,6 +80,7 @@ Public Class lorlaVia_ViewLichXep
         Try
             Call mdlCommon.ExportGirdControlToFile(grcDanhSachPhong)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
