@@ -23,7 +23,7 @@ Public Class lorlaVia_ViewRangBuocMon
         Try
             mdlCommon.ExportGirdControlToFile(grcDanhSachPhong)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
