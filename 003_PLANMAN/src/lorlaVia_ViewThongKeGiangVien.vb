@@ -29,7 +29,7 @@ Partial Public Class lorlaVia_ViewThongKeGiangVien
                 LoadThongKeMon(myTB.Rows(0)("Json_mons").ToString)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
