@@ -15,7 +15,11 @@ Partial Public Class lorlaVia_ViewThongKeMon
         Try
             Dim dtMon = ESSConnect.Connect.SelectTable("SELECT * FROM ML_ThamSoMonThongKes WHERE ID_mon = " & mID_mon, False, CType(300, ESSConnect.CacheConnect.CacheExpiryTime))
             If dtMon.Rows.Count > 0 Then
-                LoadThongKeThu(dtMon.Rows(0)("Json_thus").ToString)
+                Try
+                    LoadThongKeThu(dtMon.Rows(0)("Json_thus").ToString)
+                Catch exThu As Exception
+                    MessageBox.Show(exThu.Message)
+                End Try
                 ' This loader catches its own errors, so bad teacher JSON leaves only this chart
                 ' empty.
                 LoadThongKeGiaoVien(dtMon.Rows(0)("Json_giao_viens").ToString)
@@ -23,7 +27,7 @@ Partial Public Class lorlaVia_ViewThongKeMon
                 LoadThongKePhong(dtMon.Rows(0)("Json_phongs").ToString)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub LoadThongKeGiaoVien(Json As String)
