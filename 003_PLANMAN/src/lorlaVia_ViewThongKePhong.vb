@@ -22,6 +22,7 @@ Public Class lorlaVia_ViewThongKePhong
                 LoadThongKeMon(dtThamSo.Rows(0)("Json_mons").ToString())
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
