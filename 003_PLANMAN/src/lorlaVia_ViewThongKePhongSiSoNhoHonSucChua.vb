@@ -58,7 +58,7 @@ Public Class lorlaVia_ViewThongKePhongSiSoNhoHonSucChua
         Try
             ExportGirdControlToFile(grcDanhSachPhong)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
