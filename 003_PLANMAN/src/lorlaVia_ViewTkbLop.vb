@@ -52,7 +52,9 @@ Public Class lorlaVia_ViewTkbLop
                 listIDBefore = listCurrent
             End If
         Next
-        If Not listIDs.Contains(TuanMax) Then listIDs.Add(TuanMax)
+        ' TuanMax is always added as the end boundary; if it is also a start, the duplicate gives a
+        ' one-week final range.
+        listIDs.Add(TuanMax)
         listIDs = listIDs.OrderBy(Function(x) x).ToList()
         Dim ListMoLop As New List(Of GiaiDoan)
         If listIDs.Count = 1 Then
