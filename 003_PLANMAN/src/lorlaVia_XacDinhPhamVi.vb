@@ -58,6 +58,7 @@ Public Class lorlaVia_XacDinhPhamVi
             End If
             grcDanhSach.DataSource = dtSource
         Catch ex As Exception
+            XtraMessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
