@@ -24,7 +24,7 @@ Public Class lorlaVia_XemDanhSachThiSinh
             grvDanhSach.ViewCaption = "Tổng số " & dt.Rows.Count & " sinh viên"
             grcDanhSach.DataSource = dt
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
