@@ -290,7 +290,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             End If
 
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -350,7 +350,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                         ESSConnect.Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC ([ID_lop_tc],[ID_phong],[ID_cb],[Thu],[Tiet],[So_tiet],[Loai_tiet],[Da_xep_lich],[Ghi_chu],[Tu_ngay],[Den_ngay],[Tu_tuan],[Den_tuan],[Ca_hoc],[Tu_ngay_dk],[Den_ngay_dk],[ID_cb_2]) " & vbCrLf &
                                                "SELECT " & _idlstc_me & ",[ID_phong],[ID_cb],[Thu],[Tiet],[So_tiet],[Loai_tiet],[Da_xep_lich],[Ghi_chu],[Tu_ngay],[Den_ngay],[Tu_tuan],[Den_tuan],[Ca_hoc],[Tu_ngay_dk],[Den_ngay_dk],[ID_cb_2] FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & itemsk("ID_lop_tc"))
                     Catch ex As Exception
-
+                        mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                     End Try
 
                     ' Appends ",<id>" to the list. For example, "12,15" with new ID 31 becomes
