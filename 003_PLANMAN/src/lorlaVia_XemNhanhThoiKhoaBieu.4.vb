@@ -81,7 +81,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             ' A cleared or non-numeric week leaves the row unchanged.
             If Not IsNumeric(luTuTuan.EditValue) Then Exit Sub
             ' The handler is detached so the SetFocusedRowCellValue calls below do not re-enter
-            ' CellValueChanged. It is attached again after UpdateSk.
+            ' CellValueChanged. It is attached again after UpdateSk, or in the catch block on error.
             RemoveHandler grvDanhSachLopSuKien.CellValueChanged, AddressOf grvDanhSachLopSuKien_CellValueChanged
             Dim crTuan = luTuTuan.Properties.GetDataSourceRowByKeyValue(luTuTuan.EditValue)
             grvDanhSachLopSuKien.SetFocusedRowCellValue("Tu_nam", crTuan("Nam"))
@@ -102,16 +102,20 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             UpdateSk(dr)
             AddHandler grvDanhSachLopSuKien.CellValueChanged, AddressOf grvDanhSachLopSuKien_CellValueChanged
         Catch ex As Exception
+            RemoveHandler grvDanhSachLopSuKien.CellValueChanged, AddressOf grvDanhSachLopSuKien_CellValueChanged
+            AddHandler grvDanhSachLopSuKien.CellValueChanged, AddressOf grvDanhSachLopSuKien_CellValueChanged
         End Try
     End Sub
 
     ''' <summary>
-    ''' Unlike the start-week handler, CellValueChanged stays attached here, so the two
-    ''' SetFocusedRowCellValue calls also run that handler's lock checks.
+    ''' A locked or checked-in event is refused before any cell changes. Unlike the start-week
+    ''' handler, CellValueChanged stays attached here, so the two SetFocusedRowCellValue calls
+    ''' also run that handler.
     ''' </summary>
     Private Sub luDenTuan_EditValueChanged(sender As Object, e As EventArgs) Handles luDenTuan.EditValueChanged
         Try
             Dim luDenTuan As LookUpEdit = sender
+            If SuKienBiKhoa(grvDanhSachLopSuKien.GetFocusedDataRow()) Then Exit Sub
             Dim crTuan = luDenTuan.Properties.GetDataSourceRowByKeyValue(luDenTuan.EditValue)
             grvDanhSachLopSuKien.SetFocusedRowCellValue("Den_nam", crTuan("Nam"))
             grvDanhSachLopSuKien.SetFocusedRowCellValue("Den_ngay", crTuan("Den_ngay"))
@@ -127,8 +131,26 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             Next
             UpdateSk(dr)
         Catch ex As Exception
+            Thongbao(ex.Message, vbInformation + vbOKOnly)
         End Try
     End Sub
+
+    Private Function SuKienBiKhoa(dr As DataRow) As Boolean
+        If IsNothing(dr) OrElse CheckDangKyMoKhoa(_Ky_dang_ky) Then Return False
+        Dim sThongBao As String = ""
+        If Not String.IsNullOrEmpty(dr("Lock_dot").ToString) AndAlso CBool(dr("Lock_dot").ToString) Then
+            sThongBao = "Đợt học này đã khóa, bạn không thể chỉnh sửa./."
+        ElseIf Not String.IsNullOrEmpty(dr("Lock_lop_tc").ToString) AndAlso CBool(dr("Lock_lop_tc").ToString) Then
+            sThongBao = "Lớp tín chỉ này đã khóa, bạn không thể chỉnh sửa./."
+        ElseIf Not String.IsNullOrEmpty(dr("Lock_sk").ToString) AndAlso CBool(dr("Lock_sk").ToString) Then
+            sThongBao = "Sự kiện này đã khóa, bạn không thể chỉnh sửa./."
+        ElseIf Not CheckNhatKyTheoDoiLop(dr("ID")) Then
+            sThongBao = "Sự kiện này đã checkin trên cổng, bạn không thể chỉnh sửa nó nữa./."
+        End If
+        If sThongBao = "" Then Return False
+        MessageBox.Show(sThongBao, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Return True
+    End Function
     ''' <summary>
     ''' Exiting on a lock leaves the edited value in the grid and only skips the cascades and saves
     ''' below.
@@ -281,6 +303,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                 If dr.Item("ID") > 0 Then UpdateSk(dr)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, vbInformation + vbOKOnly)
         End Try
     End Sub
 
