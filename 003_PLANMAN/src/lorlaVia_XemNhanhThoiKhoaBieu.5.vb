@@ -131,6 +131,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             grcDanhSachLopSuKien.DataSource = dtLopSuKien.DefaultView.ToTable()
 
         Catch ex As Exception
+            ThongBao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -216,11 +217,8 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                 End If
             Next
 
-            ' An error from the UPDATE is caught here, so the grid below still takes the new list.
-            Try
-                Connect.Execute("UPDATE dbo.PLAN_LopTinChi_TC SET ID_lops = '" & list_lop & "' WHERE ID_lop_tc = " & ID_lop_tc)
-            Catch ex As Exception
-            End Try
+            ' An error from the UPDATE is passed to the outer handler, so the grid below keeps the old list.
+            Connect.Execute("UPDATE dbo.PLAN_LopTinChi_TC SET ID_lops = '" & list_lop & "' WHERE ID_lop_tc = " & ID_lop_tc)
 
             Dim focusRowHandleThemBot = grvDanhSachLopSuKien.FocusedRowHandle
             grcDanhSachLopSuKien.DataSource = tableLopSuKien
@@ -262,16 +260,13 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                 End If
             Next
 
-            Try
-                Connect.Execute("UPDATE dbo.PLAN_LopTinChi_TC SET ID_lops = '" & list_lop & "' WHERE ID_lop_tc = " & ID_lop_tc)
+            Connect.Execute("UPDATE dbo.PLAN_LopTinChi_TC SET ID_lops = '" & list_lop & "' WHERE ID_lop_tc = " & ID_lop_tc)
 
-                'Insert bảng lớp phạm vi đăng ký
-                Dim t = New ESS.Bussines.ThoiKhoaBieu_OISP
-                ' This runs only when the UPDATE did not throw, because an exception skips
-                ' straight to the Catch.
-                t.CapNhatPhamViDangKy(ID_lop_tc, Nothing)
-            Catch ex As Exception
-            End Try
+            'Insert bảng lớp phạm vi đăng ký
+            Dim t = New ESS.Bussines.ThoiKhoaBieu_OISP
+            ' This runs only when the UPDATE did not throw, because an exception skips
+            ' straight to the Catch.
+            t.CapNhatPhamViDangKy(ID_lop_tc, Nothing)
 
             grcDanhSachLopSuKien.DataSource = tableLopSuKien
             grvDanhSachLopSuKien.FocusedRowHandle = focusRowHandleLopSuKien
