@@ -40,6 +40,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             If Not drDragValue Is Nothing AndAlso Not gridTable Is Nothing AndAlso Not drDragValue.Table Is gridTable Then
 
                 Dim dr = grvDanhSachLopSuKien.GetDataRow(index)
+                If dr Is Nothing Then Exit Sub
 
                 ' The lock and check-in rules apply only when CheckDangKyMoKhoa is False for this
                 ' registration period. An empty lock cell counts as unlocked.
@@ -88,9 +89,9 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                             grvDanhSachLopSuKien.SetRowCellValue(index, "Ma_cb", ma_cb)
 
                             ' The change is saved for the row under the cursor and for every row
-                            ' ticked in Chon, one save per row.
+                            ' ticked in Chon that may be edited, one save per row.
                             For i As Integer = 0 To dtSk.Count - 1
-                                If dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk Then
+                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso CoTheSuaSk(dtSk.Item(i)) Then
                                     dtSk.Item(i)("ID_cb") = id_gv
                                     UpdateSk(dtSk.Item(i))
                                 End If
@@ -183,6 +184,14 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
 
     End Sub
 
+    Private Function CoTheSuaSk(drSk As DataRowView) As Boolean
+        If mdlCommon.CheckDangKyMoKhoa(_Ky_dang_ky) Then Return True
+        For Each col As String In New String() {"Lock_dot", "Lock_lop_tc", "Lock_sk"}
+            If Not String.IsNullOrEmpty(drSk(col).ToString()) AndAlso CBool(drSk(col).ToString()) Then Return False
+        Next
+        Return mdlCommon.CheckNhatKyTheoDoiLop(drSk("ID"))
+    End Function
+
     Private Sub UpdateSk(drSk As DataRow)
 
         Try
@@ -214,8 +223,8 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             skModel.ID = CInt(drSk("ID"))
             skModel.Loai_tiet = CInt(drSk("Loai_tiet"))
             skModel.ID_loai_doi_tuong = CInt(drSk("ID_loai_doi_tuong"))
-            ' Only this overload sets isXep, and only when both Thu and Tiet are zero or more. The
-            ' DataRowView overload below always sends isXep False, and that is the one the
+            ' isXep is set only when both Thu and Tiet are zero or more. The DataRowView overload
+            ' below does the same, and that is the one the
             ' drag-drop loops call.
             If skModel.Thu >= 0 And skModel.Tiet >= 0 Then skModel.isXep = True
 
@@ -265,6 +274,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             skModel.ID = CInt(drSk("ID"))
             skModel.Loai_tiet = CInt(drSk("Loai_tiet"))
             skModel.ID_loai_doi_tuong = CInt(drSk("ID_loai_doi_tuong"))
+            If skModel.Thu >= 0 And skModel.Tiet >= 0 Then skModel.isXep = True
             sk_plan.UpdateVALLALIN(skModel, skModel.Tu_nam & "-" & skModel.Tu_nam + 1)
             TinhTongTiet(skModel.ID_lop_tc)
 
@@ -345,18 +355,18 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
 
                 'Xử lý xóa phần tử và update lại sự kiện
 
-                If grvDanhSachLopSuKien.FocusedColumn.FieldName = "Giao_vien" Or grvDanhSachLopSuKien.FocusedColumn.FieldName = "Ma_cb" Then
+                If grvDanhSachLopSuKien.FocusedColumn.FieldName = "Ho_ten" Or grvDanhSachLopSuKien.FocusedColumn.FieldName = "Ma_cb" Then
                     If MessageBox.Show("Xác nhận xóa giáo viên của sự kiện này?", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                         Exit Sub
                     End If
                     Dim idSk = CInt(grvDanhSachLopSuKien.GetFocusedDataRow()("ID"))
-                    ' A teacher is cleared with NULL in the database, while the grid cell is set
-                    ' to 0.
+                    ' A teacher is cleared with NULL in the database and in the grid
+                    ' cell.
                     ESSConnect.Connect.Execute("UPDATE Plan_SuKiensTinChi_TC SET ID_cb = NULL WHERE ID = " & idSk)
                     'Sau đó update lại giá trị vào gridview
-                    grvDanhSachLopSuKien.SetRowCellValue(grvDanhSachLopSuKien.FocusedRowHandle, "ID_cb", 0)
+                    grvDanhSachLopSuKien.SetRowCellValue(grvDanhSachLopSuKien.FocusedRowHandle, "ID_cb", DBNull.Value)
                     grvDanhSachLopSuKien.SetRowCellValue(grvDanhSachLopSuKien.FocusedRowHandle, "Ma_cb", String.Empty)
-                    grvDanhSachLopSuKien.SetRowCellValue(grvDanhSachLopSuKien.FocusedRowHandle, "Giao_vien", String.Empty)
+                    grvDanhSachLopSuKien.SetRowCellValue(grvDanhSachLopSuKien.FocusedRowHandle, "Ho_ten", String.Empty)
                 End If
 
             End If
@@ -364,7 +374,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             If e.KeyCode = Keys.Enter Then
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         End Try
     End Sub
 
