@@ -50,9 +50,10 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
 
             Dim dtSuKienLopHocPhan As DataView = CType(grvDanhSachLopSuKien.DataSource, DataView)
             ' The chosen day goes to every row ticked in Chon and to every row sharing the focused
-            ' row's ID, and each one is saved through UpdateSk.
+            ' row's ID (only the focused row itself when that ID is 0), and each one is saved
+            ' through UpdateSk.
             For index = 0 To dtSuKienLopHocPhan.Count - 1
-                If dtSuKienLopHocPhan(index)("Chon") Or dtSuKienLopHocPhan(index)("ID") = rowFocus("ID") Then
+                If dtSuKienLopHocPhan(index)("Chon") Or (dtSuKienLopHocPhan(index)("ID") = rowFocus("ID") And (rowFocus("ID") <> 0 Or dtSuKienLopHocPhan(index).Row Is rowFocus)) Then
                     dtSuKienLopHocPhan(index)("Thu") = luThu.EditValue
                     UpdateSk(dtSuKienLopHocPhan(index))
                 End If
@@ -277,6 +278,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                 SetColInGridView()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -304,6 +306,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                 End If
             Next
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
