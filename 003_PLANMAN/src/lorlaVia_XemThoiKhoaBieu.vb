@@ -703,7 +703,7 @@ Public Class lorlaVia_XemThoiKhoaBieu
     End Sub
     ''' <summary>
     ''' Builds the whole-school teaching schedule, one row per scheduled event of each credit class.
-    ''' On any exception the function returns Nothing instead of throwing.
+    ''' Any exception is passed on to the caller.
     ''' </summary>
     Public Function InBaoCao_TKB_TinChi(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String) As DataTable
         Try
@@ -758,17 +758,17 @@ Public Class lorlaVia_XemThoiKhoaBieu
                     ' Thu and Tiet are stored zero-based. Thu 0 prints as "Thứ 2". A slot with Thu
                     ' 2, Tiet 2 and So_tiet 3 covers periods 3 to 5 and prints as "Thứ 4(3-5)". A
                     ' negative Thu or Tiet becomes the marker '-1', and a date whose year is 1990
-                    ' or earlier is replaced by an empty string.
-                    strSQL = "SELECT CASE WHEN Thu>=0 THEN Thu+2 ELSE '-1' END AS Thu, CASE WHEN Tiet>=0 THEN Tiet+1 ELSE '-1' END AS Tu_tiet, CASE WHEN Tiet>=0 THEN Tiet+So_tiet ELSE '-1' END AS Den_tiet, CASE WHEN YEAR(Tu_ngay)>1990 THEN Tu_ngay ELSE '' END AS Tu_ngay, CASE WHEN YEAR(Den_ngay)>1990 THEN Den_ngay ELSE '' END AS Den_ngay,Ho_ten,So_phong FROM PLAN_SukiensTinChi_TC a LEFT JOIN PLAN_GiaoVien b ON a.ID_cb=b.ID_cb LEFT JOIN dmPhongHoc c ON a.ID_phong=c.ID_phong WHERE ID_lop_tc=" & dtLop.Rows(j)("ID_lop_tc")
+                    ' or earlier is replaced by NULL.
+                    strSQL = "SELECT CASE WHEN Thu>=0 THEN Thu+2 ELSE '-1' END AS Thu, CASE WHEN Tiet>=0 THEN Tiet+1 ELSE '-1' END AS Tu_tiet, CASE WHEN Tiet>=0 THEN Tiet+So_tiet ELSE '-1' END AS Den_tiet, CASE WHEN YEAR(Tu_ngay)>1990 THEN Tu_ngay ELSE NULL END AS Tu_ngay, CASE WHEN YEAR(Den_ngay)>1990 THEN Den_ngay ELSE NULL END AS Den_ngay,Ho_ten,So_phong FROM PLAN_SukiensTinChi_TC a LEFT JOIN PLAN_GiaoVien b ON a.ID_cb=b.ID_cb LEFT JOIN dmPhongHoc c ON a.ID_phong=c.ID_phong WHERE ID_lop_tc=" & dtLop.Rows(j)("ID_lop_tc")
                     Dim dtSuKien As DataTable = objDanhMuc.LoadDanhMuc(strSQL)
                     For k As Integer = 0 To dtSuKien.Rows.Count - 1
                         Dim v_Row As DataRow = v_Table.NewRow
                         v_Row("Hoc_ky") = Hoc_ky
                         v_Row("Nam_hoc") = Nam_hoc
-                        ' Both dates go through CDate and are joined by a line break, so each cell
-                        ' shows the start date above the end date in the current culture's date
-                        ' format.
-                        v_Row("TuDen_Ngay") = CDate(dtSuKien.Rows(k)("Tu_Ngay")).Date & vbCrLf & CDate(dtSuKien.Rows(k)("Den_Ngay")).Date
+                        ' Both dates go through CDate (a NULL date stays blank) and are joined by a
+                        ' line break, so each cell shows the start date above the end date in the
+                        ' current culture's date format.
+                        v_Row("TuDen_Ngay") = If(IsDBNull(dtSuKien.Rows(k)("Tu_Ngay")), "", CStr(CDate(dtSuKien.Rows(k)("Tu_Ngay")).Date)) & vbCrLf & If(IsDBNull(dtSuKien.Rows(k)("Den_Ngay")), "", CStr(CDate(dtSuKien.Rows(k)("Den_Ngay")).Date))
                         v_Row("Bo_mon") = dtMon.Rows(i)("Bo_mon")
                         v_Row("Ten_mon") = dtMon.Rows(i)("Ten_mon")
                         v_Row("Ten_lop_tc") = dtLop.Rows(j)("Ten_lop_tc")
@@ -791,12 +791,13 @@ Public Class lorlaVia_XemThoiKhoaBieu
             Next
             Return v_Table
         Catch ex As Exception
+            Throw
         End Try
     End Function
     Private Sub cmdPrint_All_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles cmdPrint_All.ItemClick
         Try
-            ' An empty table opens no report. If the builder returned Nothing, the exception
-            ' raised here is shown by Thongbao.
+            ' An empty table opens no report. An exception raised by the builder is shown by
+            ' Thongbao.
             Dim dt As DataTable = InBaoCao_TKB_TinChi(plan.Hoc_ky, plan.Nam_hoc)
             If dt.Rows.Count > 0 Then
                 ' Sorting the view by Bo_mon and then Ten_mon overrides the query's Ten_he,
