@@ -170,11 +170,13 @@ Public Class lorlaVia_XemThoiKhoaBieuPhongHoc
     End Sub
 
     Private Sub cmbToaNha_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbToaNha.KeyDown
+        If e.KeyCode <> Keys.Delete Then Exit Sub
         Me.cmbToaNha.ComboBox.SelectedIndex = -1
         Me.cmbToaNha.ComboBox.SelectedIndex = -1
     End Sub
 
     Private Sub cmbPhong_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbPhong.KeyDown
+        If e.KeyCode <> Keys.Delete Then Exit Sub
         Me.cmbPhong.ComboBox.SelectedIndex = -1
         Me.cmbPhong.ComboBox.SelectedIndex = -1
 
