@@ -197,6 +197,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                     grvSuKien.SetFocusedRowCellValue("So_phong", objSuKien.So_phong)
                     grvSuKien.SetFocusedRowCellValue("ID_phong", objSuKien.ID_phong)
                     AddHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
+                    LoadLich()
                 End If
                 If grvSuKien.FocusedColumn.FieldName = "Thu" Then
                     If Locked Then
@@ -241,7 +242,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 End If
             End If
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
