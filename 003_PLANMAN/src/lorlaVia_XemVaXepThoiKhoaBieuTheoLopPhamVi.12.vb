@@ -304,8 +304,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                     Dim strTuan_ngat As String = InputBox("Nhập tuần muốn ngắt", "Nhập")
                     If (IsNumeric(strTuan_ngat)) Then  'Bắt buộc phải là số
                         Dim tuan_ngat As Integer = CInt(strTuan_ngat)
-                        ' The split week may equal either end of the range.
-                        If tuan_ngat >= Tu_tuan_ And tuan_ngat <= Den_tuan_ Then  'Tuần phải nằm trong phạm vi'
+                        ' The split week may equal the start of the range but must be before its end.
+                        If tuan_ngat >= Tu_tuan_ And tuan_ngat < Den_tuan_ Then  'Tuần phải nằm trong phạm vi'
                             'Khi thay đổi ngày phải update lại tuần'
                             'Lấy DB, update xong sửa lại list phần trên'
                             Dim suKienThayDoi As Su_kienModel = mListSuKien.Where(Function(x) x.ID = mID).FirstOrDefault()
@@ -350,7 +350,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                             LoadLopTinChi()
                             LoadLich()
                         Else
-                            ThongBao("Tuần nhập phải lớn hơn hoặc bằng tuần bắt đầu và nhỏ hơn hoặc bằng tuần kết thúc", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                            ThongBao("Tuần nhập phải lớn hơn hoặc bằng tuần bắt đầu và nhỏ hơn tuần kết thúc", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                         End If
 
                     Else
@@ -361,7 +361,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 End If
             End If
         Catch ex As Exception
-
+            ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -379,8 +379,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
             Dim result1 As DialogResult = MessageBox.Show("Bạn có muốn tạo thêm buổi học cho lớp tín chỉ này ?", "Lưu ý",
                                      MessageBoxButtons.YesNo, MessageBoxIcon.Information)
             If (result1 = DialogResult.Yes) Then
-                ' The entry is converted to Integer. A non-numeric entry fails here and nothing is
-                ' added. A value of 0 or less adds nothing.
+                ' The entry is converted to Integer. A non-numeric entry fails here, nothing is added
+                ' and the Catch shows the error. A value of 0 or less adds nothing.
                 Dim Sl As Integer = InputBox("Nhập số lượng sự kiện muốn thêm", "Nhập số lượng", "1")
                 For i As Integer = 0 To Sl - 1
                     ' Every new session is copied from the session with ID mID.
@@ -414,7 +414,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 Next
             End If
         Catch ex As Exception
-
+            ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
