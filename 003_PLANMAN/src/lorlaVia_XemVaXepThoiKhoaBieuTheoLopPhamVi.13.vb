@@ -53,7 +53,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 LoadLich()
             End If
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -181,7 +181,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 MessageBox.Show("Bạn chưa chọn sự kiện nào!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -245,6 +245,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                             ' user sees.
                             grcSuKien.ExportToXlsx(_file_temp)
                             excelTempObject.LoadFromFile(_file_temp)
+                            System.IO.File.Delete(_file_temp)
                             Dim sheetTemp = excelTempObject.Worksheets.Item(0)
                             sheetTemp.Name = "Giao diện xem"
                             wbStartEx.Worksheets.AddCopy(sheetTemp)
@@ -316,7 +317,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 Process.Start(save.FileName)
             End If
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             ' Closes the wait form after success or after an error.
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
