@@ -62,6 +62,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
             mListSuKien = mbllThoiKhoaBieu.GetListSuKien()
             mkhTuan = mbllThoiKhoaBieu.GetKhTuan()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             ' Runs even when the reload fails: the splash screen is closed and both grids are
             ' redrawn from whatever data is currently held.
@@ -218,7 +219,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
 
     Private Sub luID_cb_EditValueChanged(sender As Object, e As System.EventArgs) Handles luID_cb.EditValueChanged
         ' Only values that parse as a GUID trigger loading the teacher's timetable.
-        If IsGuid(luID_cb.EditValue.ToString()) Then
+        If luID_cb.EditValue IsNot Nothing AndAlso IsGuid(luID_cb.EditValue.ToString()) Then
             LoadLichGiaoVien(0, CType(luID_cb.EditValue, String))
         End If
     End Sub
@@ -350,12 +351,15 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
             ' Each grid is exported to xlsx in memory, reloaded with Spire.XLS, and its first
             ' sheet is copied into the output workbook.
             grvTKB.ExportToXlsx(stream, options)
+            stream.Position = 0
             tempBook.LoadFromStream(stream)
             Dim worksheet1 As Worksheet = tempBook.Worksheets(0)
             worksheet1.Name = "Lịch hiển thị"
             outputBook.Worksheets.AddCopy(worksheet1)
 
+            stream.SetLength(0)
             grvSuKien.ExportToXlsx(stream, options)
+            stream.Position = 0
             tempBook.LoadFromStream(stream)
             Dim worksheet2 As Worksheet = tempBook.Worksheets(0)
             worksheet2.Name = "Sự kiện"
@@ -372,6 +376,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 Process.Start(dlgSave.FileName)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -468,7 +473,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 ).FirstOrDefault()
             ' The copy is taken before Loai_tiet is overwritten, so the entry added to
             ' mListSuKienThayDoi keeps the event as it was before this edit.
-            Dim rowcp As Su_kienModel = row.Copy()
+            Dim rowcp As Su_kienModel = row?.Copy()
 
             If Not IsNothing(row) Then
 
@@ -476,6 +481,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 ' this change is not handled a second time, and it is re-attached once the cell is
                 ' set.
                 RemoveHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
+                Try
                 Dim tmp As DevExpress.XtraEditors.LookUpEdit = CType(sender, DevExpress.XtraEditors.LookUpEdit)
                 ' The model is updated and saved through UpdateVALLALIN first, and only then is the
                 ' grid cell written, so the grid shows a value that has already been sent for
@@ -486,7 +492,9 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 rowcp.Mo_ta_thay_doi = "Thay đổi loại tiết"
                 mListSuKienThayDoi.Add(rowcp)
 
+                Finally
                 AddHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
+                End Try
             End If
 
         Catch ex As Exception
@@ -510,13 +518,14 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
             ).FirstOrDefault()
             ' Copied before ID_loai_doi_tuong is replaced, so the change list records the earlier
             ' teaching group.
-            Dim rowcp As Su_kienModel = row.Copy()
+            Dim rowcp As Su_kienModel = row?.Copy()
 
             If Not IsNothing(row) Then
 
                 ' Detached for the same reason as in luLoaiTiet_EditValueChanged: the
                 ' SetRowCellValue call below must not trigger crdSuKien_CellValueChanged.
                 RemoveHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
+                Try
                 Dim tmp As DevExpress.XtraEditors.LookUpEdit = CType(sender, DevExpress.XtraEditors.LookUpEdit)
                 row.ID_loai_doi_tuong = tmp.EditValue
                 mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(row, mNam_hoc)
@@ -524,7 +533,9 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 rowcp.Mo_ta_thay_doi = "Thay đổi loại giảng dạy"
                 mListSuKienThayDoi.Add(rowcp)
 
+                Finally
                 AddHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
+                End Try
             End If
 
         Catch ex As Exception
