@@ -25,7 +25,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
             ' opened.
             If IsNothing(row) Then Exit Sub
 
-            Dim frm = New lorlaVia_LogSuKien(mbllThoiKhoaBieu, 0, row("ID"))
+            Using frm = New lorlaVia_LogSuKien(mbllThoiKhoaBieu, 0, row("ID"))
             ' ShowDialog blocks until the history window closes, so Tag is read after it has been
             ' set.
             frm.ShowDialog()
@@ -36,7 +36,9 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 LoadLopTinChi()
                 LoadLich()
             End If
+            End Using
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
