@@ -207,6 +207,8 @@ WHERE YEAR(Tu_ngay) = " & CInt(Val(mNam_hoc.Split("-"c)(0))) & " OR YEAR(Den_nga
 
             grvTKB.RowHeight = Convert.ToInt32(spEditHight.Value)
         Catch ex As Exception
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+            XtraMessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
         End Try
@@ -255,6 +257,7 @@ WHERE b.Tu_ngay >= '{0}' AND b.Den_ngay <= '{1}'", mMinDate.ToString("yyyy-MM-dd
 
             mdtKeHoachLop = ESSConnect.Connect.SelectTable(sql, False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
         Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -392,6 +395,7 @@ WHERE b.Tu_ngay >= '{0}' AND b.Den_ngay <= '{1}'", mMinDate.ToString("yyyy-MM-dd
             End If
 
         Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
