@@ -15,7 +15,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
     Private Sub LoadLich()
         Try
 
-            If Not IsNumeric(luTu_tuan.EditValue) And Not IsNumeric(luDen_tuan.EditValue) Then
+            If Not IsNumeric(luTu_tuan.EditValue) Or Not IsNumeric(luDen_tuan.EditValue) Then
                 Exit Sub
             End If
             Dim _tungay As Date = luTu_tuan.GetSelectedDataRow()("Tu_ngay")
@@ -120,12 +120,11 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
 
 
             ' Events are kept when their Tu_tuan or Den_tuan lies between the Tu_tuan of the two
-            ' selected weeks. An event that starts before and ends after the range matches neither
-            ' test.
+            ' selected weeks, or when they start before and end after that range.
             If IsNumeric(luTu_tuan.EditValue) And IsNumeric(luDen_tuan.EditValue) Then     'Và đang tạo lịch
 
                 'Lấy sự kiện
-                Dim ListSuKien As List(Of Su_kienModel) = mListSuKien.Where(Function(x) (x.Tu_tuan >= luTu_tuan.GetSelectedDataRow()("Tu_tuan") And x.Tu_tuan <= luDen_tuan.GetSelectedDataRow()("Tu_tuan")) Or (x.Den_tuan >= luTu_tuan.GetSelectedDataRow()("Tu_tuan") And x.Den_tuan <= luDen_tuan.GetSelectedDataRow()("Tu_tuan"))).ToList
+                Dim ListSuKien As List(Of Su_kienModel) = mListSuKien.Where(Function(x) (x.Tu_tuan >= luTu_tuan.GetSelectedDataRow()("Tu_tuan") And x.Tu_tuan <= luDen_tuan.GetSelectedDataRow()("Tu_tuan")) Or (x.Den_tuan >= luTu_tuan.GetSelectedDataRow()("Tu_tuan") And x.Den_tuan <= luDen_tuan.GetSelectedDataRow()("Tu_tuan")) Or (x.Tu_tuan <= luTu_tuan.GetSelectedDataRow()("Tu_tuan") And x.Den_tuan >= luDen_tuan.GetSelectedDataRow()("Tu_tuan"))).ToList
 
                 'Kiểm tra lớp xem sự kiện có tham gia lớp nào?
                 If Not IsNothing(mID_lops) Then
