@@ -144,13 +144,14 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
             Else
                 Dim ID_bm As Integer = -1
                 If tsLocGiaoVienBoMon.Checked Then
-                    ' Needs a focused row in grvSuKien. Without one the call fails and the Catch
-                    ' leaves the teacher grid as it was.
+                    ' Needs a focused row in grvSuKien. Without one the teacher grid is left as it
+                    ' was.
+                    If IsNothing(grvSuKien.GetFocusedDataRow) Then Exit Sub
                     Dim ID_mon As Integer = grvSuKien.GetFocusedDataRow.Item("ID_mon")
                     Dim Rowss = mdtMon.Select("ID_mon='" & ID_mon & "'")
                     If Rowss.Length > 0 Then
                         ' -1 means no department filter; a non-numeric or zero ID_bm maps to -1.
-                        ID_bm = IIf(IsNumeric(Rowss(0).Item("ID_bm")), IIf(Rowss(0).Item("ID_bm") = 0, -1, Rowss(0).Item("ID_bm")), -1)
+                        ID_bm = If(IsNumeric(Rowss(0).Item("ID_bm")), If(Rowss(0).Item("ID_bm") = 0, -1, Rowss(0).Item("ID_bm")), -1)
                     End If
                 End If
                 ' The periods are passed as mdtTiets' default view currently sorts and filters
@@ -162,11 +163,13 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 grvGiaoVien.BestFitColumns()
             End If
         Catch ex As Exception
+            XtraMessageBox.Show(ex.Message)
         End Try
 
     End Sub
     Private Sub LoadLichPhongHoc(ByVal Tuan_thu As Integer, ByVal ID_phong As Integer)
         DevExpress.XtraSplashScreen.SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
+        Try
         DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription("Đang khởi tạo dữ liệu...")
 
         If TabPane.SelectedPage.Name.ToString.ToLower = "tabLichBan1Phong".ToLower Then
@@ -184,9 +187,11 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
             mdtLichBanPhongHoc.TableName = "dtPhongHoc"
             grcPhongHoc.DataSource = mdtLichBanPhongHoc
             grvPhongHoc.ViewCaption = "LỊCH BẬN PHÒNG TỪ " + mTu_ngay.ToString("dd/MM/yyyy") + " - " + mDen_ngay.ToString("dd/MM/yyyy")
-            grvGiaoVien.BestFitColumns()
+            grvPhongHoc.BestFitColumns()
         End If
-        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+        Finally
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+        End Try
     End Sub
     Private Sub formatgridviewphong()
         grvLichBanCua1Phong.Columns.Clear()
@@ -372,8 +377,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
         Dim Tu_Ngay As DateTime = GetTuNgay(Tu_nam, Tu_tuan)
         Dim Den_Ngay As DateTime = GetDenNgay(Den_nam, Den_tuan)
 
-        If IsNothing(Tu_Ngay) Then Return False
-        If IsNothing(Den_Ngay) Then Return False
+        If Tu_Ngay = DateTime.MinValue Then Return False
+        If Den_Ngay = DateTime.MinValue Then Return False
 
         ' Only events lying wholly inside the week range count; one that starts before Tu_Ngay or
         ' ends after Den_Ngay is ignored. The event itself is excluded by ID, and only the single
