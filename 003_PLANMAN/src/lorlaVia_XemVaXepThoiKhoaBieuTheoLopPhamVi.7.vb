@@ -187,13 +187,16 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                 ' schedules load.
                 RemoveHandler luID_phong.EditValueChanged, AddressOf luID_phong_EditValueChanged
                 RemoveHandler luID_cb.EditValueChanged, AddressOf luID_cb_EditValueChanged
-                luID_phong.EditValue = _ID_phong
-                luID_cb.EditValue = _ID_cb
-                LoadLichPhongHoc(0, _ID_phong)
-                LoadLichGiaoVien(0, _ID_cb)
-                LoadLich()
-                AddHandler luID_phong.EditValueChanged, AddressOf luID_phong_EditValueChanged
-                AddHandler luID_cb.EditValueChanged, AddressOf luID_cb_EditValueChanged
+                Try
+                    luID_phong.EditValue = _ID_phong
+                    luID_cb.EditValue = _ID_cb
+                    LoadLichPhongHoc(0, _ID_phong)
+                    LoadLichGiaoVien(0, _ID_cb)
+                    LoadLich()
+                Finally
+                    AddHandler luID_phong.EditValueChanged, AddressOf luID_phong_EditValueChanged
+                    AddHandler luID_cb.EditValueChanged, AddressOf luID_cb_EditValueChanged
+                End Try
 
             End If
 
@@ -251,7 +254,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
 
 #Region "drap drop"
 
-    Private Sub grvHinhThuc_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles grvSuKien.MouseDown, grvGiaoVien.MouseDown, grvKeHoachTuan.MouseDown, grvTKB.MouseDown, grvPhongHoc.MouseDown, grvLichBanCua1Phong.MouseMove
+    Private Sub grvHinhThuc_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles grvSuKien.MouseDown, grvGiaoVien.MouseDown, grvKeHoachTuan.MouseDown, grvTKB.MouseDown, grvPhongHoc.MouseDown, grvLichBanCua1Phong.MouseDown
         Dim View As GridView = TryCast(sender, GridView)
         ' The hit is cleared first so a stale press can never start a drag.
         downHitInfo = Nothing
