@@ -18,8 +18,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
     ''' session under the cursor.
     ''' </summary>
     Private Sub grcDanhSach_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles grcTKB.DragDrop
-        ' While Locked is set, every drop is refused before any dragged data is read.
-        If Locked Then
+        ' While Locked is set, every drop other than a teacher row is refused.
+        If Locked AndAlso Not IsTeacherDrop(e) Then
             mdlMsg.Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.",
                                         MsgBoxStyle.Information, "Thông báo", Drawing.ContentAlignment.MiddleCenter)
             Exit Sub
@@ -290,6 +290,10 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
 
                                 Exit Sub
                             End If
+                            If su_kien_hp.Locked Then
+                                MessageBox.Show("Sự kiện đang khóa, bạn không thể thay đổi", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                Exit Sub
+                            End If
                             Dim sukientruoc = su_kien_hp.Copy
                             Dim Thu_cu As Integer
                             Dim Tiet_cu As Integer
@@ -374,7 +378,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                     ' "#2" gives ordinal 2.
                     Dim So_thu_tu As Integer = Buoi_hoc.Replace("#", String.Empty)
                     Dim s_kientmp = mListSuKien.Where(Function(x) x.So_thu_tu = So_thu_tu And x.ID_lop_tc = id_phong_h).FirstOrDefault
-                    Dim sukientruoc = s_kientmp.Copy
+                    Dim sukientruoc = If(s_kientmp Is Nothing, Nothing, s_kientmp.Copy)
                     If Not IsNothing(s_kientmp) Then
                         If Not s_kientmp.Locked Then
                             ' The room clash check uses the form-wide week range
@@ -421,7 +425,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                     Dim id_giao_vien_h As Integer = IIf(IsNumeric(grvSuKien.GetFocusedDataRow.Item("ID_lop_tc")), grvSuKien.GetFocusedDataRow.Item("ID_lop_tc"), -1)
                     Dim So_thu_tu As Integer = Buoi_hoc.Replace("#", String.Empty)
                     Dim s_kientmp = mListSuKien.Where(Function(x) x.So_thu_tu = So_thu_tu And x.ID_lop_tc = id_giao_vien_h).FirstOrDefault
-                    Dim sukientruoc = s_kientmp.Copy
+                    Dim sukientruoc = If(s_kientmp Is Nothing, Nothing, s_kientmp.Copy)
                     If Not IsNothing(s_kientmp) Then
                         If Not s_kientmp.Locked Then
                             ' The current teacher is kept so it can be written back when the user
@@ -452,5 +456,13 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
             End If
         End If
     End Sub
+
+    Private Function IsTeacherDrop(e As System.Windows.Forms.DragEventArgs) As Boolean
+        If Not e.Data.GetDataPresent(GetType(DataRow)) Then Return False
+        Dim r = TryCast(e.Data.GetData(GetType(DataRow)), DataRow)
+        If r Is Nothing OrElse r.Table Is Nothing Then Return False
+        Dim name = r.Table.TableName.ToLower
+        Return name = "dtgiaovien" Or name = "dtmotgiaovien"
+    End Function
 
 End Class
