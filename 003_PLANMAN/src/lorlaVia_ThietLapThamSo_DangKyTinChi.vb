@@ -17,7 +17,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi
     ''' The caller reads this after the dialog closes. It is True when the user pressed Close and
     ''' False after a save that passed validation.
     ''' </summary>
-    Private mThoat As Boolean
+    Private mThoat As Boolean = True
     Public Property Thoat() As Boolean
         Get
             Return mThoat
