@@ -4,7 +4,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChiItem
     ''' validation passes and objQuyDinhSoTinChi has been filled, so the caller must check it before
     ''' reading that property.
     ''' </summary>
-    Dim mThoat As Boolean
+    Dim mThoat As Boolean = True
     Dim mEdit As Boolean = False
     Dim mdr As DataRow
     Dim LoaderCombobox As Boolean = False
