@@ -87,6 +87,7 @@ Public Class lorlaVia_ThoiKhoaBieuXepThuCong
     End Sub
     Private Sub fgSK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles fgSK.Click
         ' Shows the timetable of the selected class rather than of the whole course.
+        If fgSK.DataSource Is Nothing OrElse fgSK.RowSel < fgSK.Rows.Fixed Then Exit Sub
         Dim idx As Integer = CInt(fgSK(fgSK.RowSel, "idx_lop"))
         fg.DataSource = _plan.Lich_lop(idx)
         For i As Integer = fg.Rows.Fixed To fg.Rows.Count - 1
@@ -356,29 +357,32 @@ Public Class lorlaVia_ThoiKhoaBieuXepThuCong
     Private Sub Tudong()
         Try
             If _plan Is Nothing Then Exit Sub
-            Dim frm As New lorlaVia_ThoiKhoaBieuXepTuDong
-            frm.ShowDialog()
-            ' Nothing is scheduled unless the options dialog was saved.
-            If frm.Save = True Then
-                Cursor = Cursors.WaitCursor
-                Dim lst_lop As New ArrayList
-                ' Only ticked classes of the currently loaded course are passed on, as idx_lop
-                ' values.
-                Dim dt_lop As DataTable = CType(fgSK.DataSource, DataTable)
-                For i As Integer = 0 To dt_lop.Rows.Count - 1
-                    If CBool(dt_lop.Rows(i)("Chon")) Then
-                        lst_lop.Add(dt_lop.Rows(i)("idx_lop"))
-                    End If
-                Next
-                _plan.Thu_xep_TKB = frm.Thu_xep_TKB
-                _plan.Lop_xep_TKB = lst_lop
-                _plan.Xep_tu_dong_ly_thuyet()
-                _plan.Xep_tu_dong_thuc_hanh()
-                Cursor = Cursors.Default
-                Thongbao("Số lượng sự kiện chưa thể xếp lịch là : " & _plan.So_su_kien_chua_xep_lich.ToString, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-            End If
+            Using frm As New lorlaVia_ThoiKhoaBieuXepTuDong
+                frm.ShowDialog()
+                ' Nothing is scheduled unless the options dialog was saved.
+                If frm.Save = True Then
+                    Cursor = Cursors.WaitCursor
+                    Dim lst_lop As New ArrayList
+                    ' Only ticked classes of the currently loaded course are passed on, as idx_lop
+                    ' values.
+                    Dim dt_lop As DataTable = CType(fgSK.DataSource, DataTable)
+                    For i As Integer = 0 To dt_lop.Rows.Count - 1
+                        If CBool(dt_lop.Rows(i)("Chon")) Then
+                            lst_lop.Add(dt_lop.Rows(i)("idx_lop"))
+                        End If
+                    Next
+                    _plan.Thu_xep_TKB = frm.Thu_xep_TKB
+                    _plan.Lop_xep_TKB = lst_lop
+                    _plan.Xep_tu_dong_ly_thuyet()
+                    _plan.Xep_tu_dong_thuc_hanh()
+                    Changed = True
+                    Cursor = Cursors.Default
+                    Thongbao("Số lượng sự kiện chưa thể xếp lịch là : " & _plan.So_su_kien_chua_xep_lich.ToString, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                End If
+            End Using
         Catch ex As Exception
-            Throw ex
+            Cursor = Cursors.Default
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 #End Region
