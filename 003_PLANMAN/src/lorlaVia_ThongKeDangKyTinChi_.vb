@@ -110,9 +110,10 @@ Public Class lorlaVia_ThongKeDangKyTinChi_
 
 
         Catch ex As Exception
+            SplashScreenManager.CloseForm(False)
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
-            ' The wait form is closed in Finally because the empty Catch would otherwise leave it
-            ' open after a failure.
+            ' The wait form is closed in Finally so it is also closed after a failure.
             SplashScreenManager.CloseForm(False)
 
         End Try
@@ -217,43 +218,47 @@ Public Class lorlaVia_ThongKeDangKyTinChi_
     End Sub
 
     Private Sub cmdChuyenLop_Click(sender As Object, e As EventArgs) Handles cmdChuyenLop.Click
-        Dim dtSource As DataView
+        Try
+            Dim dtSource As DataView
 
-        Dim Bus As New ESS.Bussines.LopTinChi_Bussines
-        dtSource = CType(grvDanhSach.DataSource, DataView)
+            Dim Bus As New ESS.Bussines.LopTinChi_Bussines
+            dtSource = CType(grvDanhSach.DataSource, DataView)
 
-        For i As Integer = 0 To dtSource.Count - 1
-            If dtSource.Item(i).Item("Chon") Then
-                Dim ID_mon_tc As Integer = dtSource.Item(i).Item("ID_mon_tc") ' Lấy môn tín chỉ
-                Dim ID_lop_tc_tu As Integer = dtSource.Item(i).Item("ID_lop_tc") ' Lấy lớp muốn chuyển ID
-                Dim So_sv_dang_ky As Integer = dtSource.Item(i).Item("So_sv_dang_ky") ' Lấy sĩ số
+            For i As Integer = 0 To dtSource.Count - 1
+                If dtSource.Item(i).Item("Chon") Then
+                    Dim ID_mon_tc As Integer = dtSource.Item(i).Item("ID_mon_tc") ' Lấy môn tín chỉ
+                    Dim ID_lop_tc_tu As Integer = dtSource.Item(i).Item("ID_lop_tc") ' Lấy lớp muốn chuyển ID
+                    Dim So_sv_dang_ky As Integer = dtSource.Item(i).Item("So_sv_dang_ky") ' Lấy sĩ số
 
-                Dim ID_lop_tc_den As Integer ' Biến lưu ID lớp được chọn khi form đóng
-                Dim TKB_Lop_tc_tu As Integer
-                Dim TKB_Lop_tc_den As Integer
-                ' The timetable values are fetched before the dialog opens because the dialog and
-                ' Chuyen_Lop both receive them.
-                Bus.TKB_Lop_tin_chi(ID_lop_tc_den, TKB_Lop_tc_tu, TKB_Lop_tc_den)
-                Dim ID_dot As Integer = luDot.EditValue
+                    Dim ID_lop_tc_den As Integer ' Biến lưu ID lớp được chọn khi form đóng
+                    Dim TKB_Lop_tc_tu As Integer
+                    Dim TKB_Lop_tc_den As Integer
+                    ' The timetable values are fetched before the dialog opens because the dialog and
+                    ' Chuyen_Lop both receive them.
+                    Bus.TKB_Lop_tin_chi(ID_lop_tc_den, TKB_Lop_tc_tu, TKB_Lop_tc_den)
+                    Dim ID_dot As Integer = luDot.EditValue
 
-                Dim Frm_Dialogue = New lorlaVia_ThongKeDangKyTinChiChonLop(ID_dot, dtSource, ID_mon_tc, ID_lop_tc_tu, So_sv_dang_ky, TKB_Lop_tc_tu, TKB_Lop_tc_den)
-                Frm_Dialogue.ShowDialog()
-                If Frm_Dialogue.Save Then
-                    ID_lop_tc_den = Frm_Dialogue.ID_lop_tc_den
-                    Bus.Chuyen_Lop(ID_dot, ID_mon_tc, ID_lop_tc_tu,
-                                   ID_lop_tc_den, TKB_Lop_tc_tu, TKB_Lop_tc_den)
+                    Dim Frm_Dialogue = New lorlaVia_ThongKeDangKyTinChiChonLop(ID_dot, dtSource, ID_mon_tc, ID_lop_tc_tu, So_sv_dang_ky, TKB_Lop_tc_tu, TKB_Lop_tc_den)
+                    Frm_Dialogue.ShowDialog()
+                    If Frm_Dialogue.Save Then
+                        ID_lop_tc_den = Frm_Dialogue.ID_lop_tc_den
+                        Bus.Chuyen_Lop(ID_dot, ID_mon_tc, ID_lop_tc_tu,
+                                       ID_lop_tc_den, TKB_Lop_tc_tu, TKB_Lop_tc_den)
 
-                    'Log TK4
-                    mdlCommon.SaveLog(760003, mdlEnumNConst.LoaiSuKien.Sua, "Chuyển lớp cho sinh viên ID_lop_tc_tu- ID_lop_tc_den : " & ID_lop_tc_tu & "-" & ID_lop_tc_den)
+                        'Log TK4
+                        mdlCommon.SaveLog(760003, mdlEnumNConst.LoaiSuKien.Sua, "Chuyển lớp cho sinh viên ID_lop_tc_tu- ID_lop_tc_den : " & ID_lop_tc_tu & "-" & ID_lop_tc_den)
 
-                    mdlMsg.Thongbao("Đã chuyển lớp sinh viên thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                        mdlMsg.Thongbao("Đã chuyển lớp sinh viên thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    End If
+
+                    ' Only the first checked section is handled per click, whether or not the dialog
+                    ' was saved.
+                    Exit For ' chuyển 1 học phần tín chỉ
                 End If
-
-                ' Only the first checked section is handled per click, whether or not the dialog
-                ' was saved.
-                Exit For ' chuyển 1 học phần tín chỉ
-            End If
-        Next
+            Next
+        Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        End Try
     End Sub
 
     Private Sub cmdExportExcel_Click(sender As Object, e As EventArgs) Handles cmdExportExcel.Click
