@@ -153,6 +153,7 @@ Public Class lorlaVia_ThongKeDangKy_SoLieuDuBao
                 Thongbao("Bạn chưa chọn học phần!", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
@@ -304,6 +305,7 @@ Public Class lorlaVia_ThongKeDangKy_SoLieuDuBao
                 Thongbao("Đã thống kê xong số liệu", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -326,6 +328,7 @@ Public Class lorlaVia_ThongKeDangKy_SoLieuDuBao
                 Thongbao("Đã thống kê xong số liệu", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
