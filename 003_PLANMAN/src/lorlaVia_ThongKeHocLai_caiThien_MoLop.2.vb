@@ -122,7 +122,7 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
             ' Counts rows left after the view filter, not all computed rows.
             lblSoMon.Text = "Số học phần: " & Data.DefaultView.Count
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -161,7 +161,7 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
             grcDanhSachHocPhan.DataSource = Data.DefaultView
             lblSoMon.Text = "Số học phần: " & Data.DefaultView.Count
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 #End Region
