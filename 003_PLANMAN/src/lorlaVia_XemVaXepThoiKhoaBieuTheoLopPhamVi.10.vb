@@ -262,7 +262,7 @@ labv:
 
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
         End Try
     End Sub
@@ -368,6 +368,9 @@ labv:
             Dim Den_nam_0 As Integer = sk0.Den_nam
             Dim Tu_ngay_0 As Date = sk0.Tu_ngay
             Dim Den_ngay_0 As Date = sk0.Den_ngay
+            Dim Tu_tuan_trong_dot_0 As Integer = sk0.Tu_tuan_trong_dot
+            Dim Den_tuan_trong_dot_0 As Integer = sk0.Den_tuan_trong_dot
+            Dim So_tiet_0 As Integer = sk0.So_tiet
 
             sk0.Tu_tuan = Tu_tuan
             sk0.Den_tuan = Den_tuan
@@ -390,6 +393,9 @@ labv:
 
                 sk0.Tu_ngay = Tu_ngay_0
                 sk0.Den_ngay = Den_ngay_0
+                sk0.Tu_tuan_trong_dot = Tu_tuan_trong_dot_0
+                sk0.Den_tuan_trong_dot = Den_tuan_trong_dot_0
+                sk0.So_tiet = So_tiet_0
 
 
                 Return "Giáo viên " & sk0.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
@@ -400,6 +406,9 @@ labv:
                 sk0.Den_nam = Den_nam_0
                 sk0.Tu_ngay = Tu_ngay_0
                 sk0.Den_ngay = Den_ngay_0
+                sk0.Tu_tuan_trong_dot = Tu_tuan_trong_dot_0
+                sk0.Den_tuan_trong_dot = Den_tuan_trong_dot_0
+                sk0.So_tiet = So_tiet_0
                 Return "Phòng học " & sk0.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
             If sk0.Thu >= 0 Then
