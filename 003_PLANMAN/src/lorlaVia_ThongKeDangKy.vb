@@ -307,7 +307,7 @@ Public Class lorlaVia_ThongKeDangKy
         Try
             Dim dtTemp As DataTable = CType(grcDanhSach.DataSource, DataTable)
             ' When no statistic has been run, DataSource is Nothing and this access throws. The
-            ' exception is caught and no report opens.
+            ' exception is caught and shown, and no report opens.
             If dtTemp.Rows.Count > 0 Then
                 ' The report works on a copy, so the title columns added below do not appear in
                 ' the grid or in an Excel export.
@@ -337,7 +337,7 @@ Public Class lorlaVia_ThongKeDangKy
                 frm.ShowDialog("DSSV ChuaDangKy", dtReport, "", "", "", Nothing, "", Nothing, "", Nothing, Nothing)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
         Me.Cursor = Cursors.Default
     End Sub
