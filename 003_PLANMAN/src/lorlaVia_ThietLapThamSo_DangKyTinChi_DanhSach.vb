@@ -45,6 +45,8 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach
             Dim objectThietLapDangKyTinChi As New QuyDinhSoTinChi
             Using frm As New lorlaVia_ThietLapThamSo_DangKyTinChi(False)
             Do
+                ' A dialog shown again after a save is left through its close box as a cancel too.
+                frm.Thoat = True
                 frm.ShowDialog()
                 If Not frm.Thoat Then
                     objectThietLapDangKyTinChi = frm.getValueFromUI()
@@ -286,6 +288,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach
             ' change the program, faculty, year or term.
             Do
                 frm.setValueToUI(objectThietLapDangKyTinChi)
+                frm.Thoat = True
                 frm.ShowDialog()
                 If Not frm.Thoat Then
                     objectThietLapDangKyTinChi = frm.getValueFromUI()
