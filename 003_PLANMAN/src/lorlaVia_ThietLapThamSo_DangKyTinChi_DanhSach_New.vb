@@ -136,7 +136,7 @@ WHERE ID_quy_dinh_dang_ky = {0}", drFocus("ID_quy_dinh_dang_ky"))
             End If
             Dim objQuyDinhSoTinChi = New QuyDinhSoTinChi
 
-            Dim frm1 As New lorlaVia_ThietLapThamSo_DangKyTinChiItem(drFocus, False)
+            Using frm1 As New lorlaVia_ThietLapThamSo_DangKyTinChiItem(drFocus, False)
             frm1.ShowDialog()
             ' Thoat is False only when the dialog was confirmed; otherwise nothing is saved.
             If frm1.Thoat = False Then
@@ -174,6 +174,7 @@ WHERE a.Ky_dang_ky = {0}", drFocus("Ky_dang_ky")), False, CacheConnect.CacheExpi
                 MessageBox.Show("Thêm mới thành công ./.", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
+            End Using
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Exit Sub
@@ -191,7 +192,7 @@ WHERE a.Ky_dang_ky = {0}", drFocus("Ky_dang_ky")), False, CacheConnect.CacheExpi
                 Exit Sub
             End If
             Dim objQuyDinhSoTinChi = New QuyDinhSoTinChi
-            Dim frm As New lorlaVia_ThietLapThamSo_DangKyTinChiItem(drFocus, True)
+            Using frm As New lorlaVia_ThietLapThamSo_DangKyTinChiItem(drFocus, True)
             frm.ShowDialog()
             If frm.Thoat = False Then
                 objQuyDinhSoTinChi = frm.objQuyDinhSoTinChi
@@ -205,6 +206,7 @@ WHERE a.Ky_dang_ky = {0}", drFocus("Ky_dang_ky")), False, CacheConnect.CacheExpi
                 Exit Sub
 
             End If
+            End Using
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Exit Sub
@@ -245,7 +247,7 @@ WHERE a.Ky_dang_ky = {0}", drFocus("Ky_dang_ky")), False, CacheConnect.CacheExpi
             End If
             Dim objQuyDinhSoTinChi = New QuyDinhSoTinChi
 
-            Dim frm1 As New lorlaVia_ThietLapThamSo_DangKyTinChi_PhamVi
+            Using frm1 As New lorlaVia_ThietLapThamSo_DangKyTinChi_PhamVi
             frm1.ShowDialog()
             If frm1.Thoat = False Then
                 ' Unlike adding a rule, this checks duplicates only against the focused rule's own
@@ -277,6 +279,7 @@ WHERE a.ID_quy_dinh_dang_ky = {0}", drFocus("ID_quy_dinh_dang_ky")), False, Cach
                 MessageBox.Show("Thêm mới thành công ./.", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
+            End Using
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Exit Sub
