@@ -346,4 +346,22 @@ Public Class RegistrationStatisticsTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
+    ' ---- 318: the rule dialog left through its close box ----
+
+    <Fact>
+    Public Sub ThietLapThamSo_DangKyTinChi_DanhSach_SuaLeftThroughTheDialogsCloseBox_ChangesNoRule()
+        WithRules(Sub(frm, ids)
+                      Tick(frm, ids(0), 46)
+                      Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                        Dim d = TryCast(f, lorlaVia_ThietLapThamSo_DangKyTinChi)
+                                                                        If d IsNot Nothing Then d.txtSo_tc_max_bt.Text = "30"
+                                                                        Return False
+                                                                    End Function)
+                          frm.cmdEdit.PerformClick()
+                      End Using
+                      Dim rules = Connect.SelectTable("SELECT So_hoc_trinh_max_bt FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & ids(0))
+                      Assert.Equal({25, 25, 25}, rules.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+                  End Sub)
+    End Sub
 End Class
