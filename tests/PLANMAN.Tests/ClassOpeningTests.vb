@@ -686,4 +686,24 @@ Public Class ClassOpeningTests
             Drop(d)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ChuaNopHocPhiTheoDot_CancellingTheReasonPrompt_CancelsNoRegistration()
+        Dim id = CInt(Connect.ExecuteScalar("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Ly_do) VALUES (N'" & Sv1 & "', -7, 0, N'') SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            ' the list as the class-opening screen's scan gives it, the registration ticked
+            Dim dt = Connect.SelectTable("SELECT ID, CONVERT(BIT,1) AS Chon, Ly_do FROM STU_DanhSachLopTinChi WHERE ID = " & id)
+            Using frm As New lorlaVia_ThongKeChuaNopHocPhiTheoDot(dt, "ĐỢT 1")
+                frm.Show()
+                ' Yes to the confirmation; the reason prompt has no such button and is cancelled
+                Using answer As New Dialogs("Yes")
+                    frm.btnHuy.PerformClick()
+                End Using
+            End Using
+            Assert.False(CBool(Connect.ExecuteScalar("SELECT Huy_dang_ky FROM STU_DanhSachLopTinChi WHERE ID = " & id)))
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID = " & id)
+        End Try
+    End Sub
 End Class
