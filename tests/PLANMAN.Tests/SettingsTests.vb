@@ -243,4 +243,21 @@ Public Class SettingsTests
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ThietLapBienLai_ShowsAnAfternoonPaymentWindowOnThe24HourClock()
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ biên lai chiều')")
+        Connect.Execute("INSERT INTO dmBienLaiThietLap (ID_he, Cho_phep_nop_online, Thu_hoc_phi, Thu_khoan_khac, Tu_ngay_nop, Den_ngay_nop) VALUES (" & idHe & ", 0, 0, 0, '2090-08-01 14:30:00', '2090-08-20 17:00:00')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim row = Connect.SelectTable("SELECT ID_he, Cho_phep_nop_online, Thu_hoc_phi, Thu_khoan_khac, Tu_ngay_nop, Den_ngay_nop FROM dmBienLaiThietLap WHERE ID_he = " & idHe).Rows(0)
+            Using d As New lorlaVia_ThietLapBienLai(row)
+                d.Show()
+                Assert.Equal({"14:30:00 : 01/08/2090", "17:00:00 : 20/08/2090"}, {d.dtpTuNgayNop.Text, d.dtpDenNgayNop.Text})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmBienLaiThietLap WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+        End Try
+    End Sub
 End Class
