@@ -259,6 +259,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             Thongbao("Đã thống kê xong số liệu", vbInformation + vbOKOnly, "Thông báo", ContentAlignment.MiddleCenter)
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
