@@ -200,8 +200,8 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             Me.Cursor = Cursors.WaitCursor
             If optCTDT.Checked = True Then
                 Dim dsLop As New ESS.Bussines.Lop_BLL(mdlCommon.gobjUser.dsID_lop, 0, 1, 1)
-                Dim kyThu As Integer = mdlCommon.Ky_thu(cmbHoc_ky.Text, cmbNam_hoc.Text, cmbID_he.SelectedValue, 47)
-                Dim dtThongKe As DataTable = objTK.ThongkeTheoCTDT_Nganh1(kyThu, cmbID_he.SelectedValue, cmbID_khoa.SelectedValue, 47, cmbID_nganh.SelectedValue, cmbID_chuyen_nganh.SelectedValue)
+                Dim kyThu As Integer = mdlCommon.Ky_thu(cmbHoc_ky.Text, cmbNam_hoc.Text, cmbID_he.SelectedValue, cmbTu_khoa.SelectedValue)
+                Dim dtThongKe As DataTable = objTK.ThongkeTheoCTDT_Nganh1(kyThu, cmbID_he.SelectedValue, cmbID_khoa.SelectedValue, cmbTu_khoa.SelectedValue, cmbID_nganh.SelectedValue, cmbID_chuyen_nganh.SelectedValue)
                 ' Columns.Add throws if the returned table already has a column with this name.
                 dtThongKe.Columns.Add("Hoc_lai", GetType(Integer))
                 dtThongKe.Columns.Add("Hoc_vuot", GetType(Integer))
