@@ -21,6 +21,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
                 Thongbao("Đã thống kê xong số liệu", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information)
         End Try
     End Sub
