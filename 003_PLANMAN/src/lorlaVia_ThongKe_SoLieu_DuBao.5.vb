@@ -203,7 +203,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
         If Not drv Is Nothing Then
             mID_mon = drv.Cells("ID_mon").Value
             mSo_tin_chi = drv.Cells("So_tin_chi").Value
-            mLy_thuyet = drv.Cells("Ly_thuet").Value
+            mLy_thuyet = drv.Cells("Ly_thuyet").Value
             mThuc_hanh = drv.Cells("Thuc_hanh").Value
             mHe_so = drv.Cells("He_so").Value
             mSo_sv_min = drv.Cells("So_sv_min").Value
