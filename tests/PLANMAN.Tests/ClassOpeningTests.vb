@@ -706,4 +706,25 @@ Public Class ClassOpeningTests
             Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID = " & id)
         End Try
     End Sub
+
+    ' The class timetable that Kiểm tra sự kiện opens splits the weeks where the set of sessions changes: a session of week
+    ' 8 only, the last week, shows under "Tuần 8 - 8", not under the whole span.
+    <Fact>
+    Public Sub ViewTkbLop_ShowsASessionOfTheLastWeekOnlyUnderThatWeek()
+        Dim dt As New DataTable
+        For Each c In {"ID", "Thu", "Tiet", "So_tiet", "Tu_tuan", "Den_tuan", "ID_mon"}
+            dt.Columns.Add(c, GetType(Integer))
+        Next
+        dt.Columns.Add("isLocked", GetType(Boolean))
+        For Each c In {"Ten_mon", "So_phong", "Ho_ten"}
+            dt.Columns.Add(c, GetType(String))
+        Next
+        dt.Rows.Add(1, 0, 0, 3, 1, 8, 1, False, "Môn A", "P1", "")
+        dt.Rows.Add(2, 1, 0, 3, 8, 8, 2, False, "Môn B", "P2", "")
+        Using frm As New lorlaVia_ViewTkbLop(dt, "Lớp thử")
+            frm.Show()
+            Dim rows = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)()
+            Assert.Equal({"Tuần 1 - 7|", "Tuần 1 - 7|", "Tuần 8 - 8|Môn B", "Tuần 8 - 8|"}, rows.Select(Function(r) r("Nhip") & "|" & Convert.ToString(r("T_1")).Split(CChar(vbCr))(0)))
+        End Using
+    End Sub
 End Class
