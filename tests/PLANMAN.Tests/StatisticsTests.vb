@@ -518,4 +518,37 @@ Public Class StatisticsTests
             DeleteRegistrations(ids)
         End Try
     End Sub
+    ' 511 (the saved forecast list): a search keeps the list bound to its rows, so locking the figures after a search locks
+    ' the subjects found.
+    <Fact>
+    Public Sub ThongKe_SoLieu_DuBao_DanhSach_LocksTheSubjectsFoundBySearch()
+        Dim ids = NewRegistrations()
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn thống kê', " & ids(5) & ")")
+        Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & idBm & " WHERE ID_mon = " & ids(1))
+        Connect.Execute("UPDATE STU_Lop SET Nien_khoa = N'" & NamHoc & "', Lop_chuyen_nganh = 1 WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO PLAN_ThongKeSoLieuDuBao_Duỵet (Ky_dang_ky, ID_mon, So_tin_chi, Khoa_hoc, so_sv_ctdt, so_sv_chua_dk, Lock) VALUES (" & ids(0) & ", " & ids(1) & ", 3, 45, 2, 2, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKe_SoLieu_DuBao_DanhSach(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbID_he.SelectedIndex = -1
+                frm.cmbID_he.SelectedValue = ids(6)
+                frm.cmbNam_hoc.SelectedValue = Year
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbDot_dang_ky.SelectedValue = ids(0)
+                frm.cmbTu_khoa.SelectedValue = 45
+                frm.cmbDen_khoa.SelectedValue = 45
+                frm.cmdVIEW.PerformClick()
+                frm.txtSearch.Text = "TK"
+                frm.btnSearch.PerformClick()
+                frm.cmdChotSoLieu.PerformClick()
+                Assert.True(CBool(Connect.ExecuteScalar("SELECT Lock FROM PLAN_ThongKeSoLieuDuBao_Duỵet WHERE Ky_dang_ky = " & ids(0))))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_ThongKeSoLieuDuBao_Duỵet WHERE Ky_dang_ky = " & ids(0))
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
 End Class
