@@ -28,7 +28,7 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
             If MessageBox.Show("Xác nhận quét thông tin điểm, học phí để lấy ghi chú thi. Ghi chú có thể đè vào dữ liệu ghi chú đang có. Xác nhận tiếp tục ??", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 Return
             End If
-            Dim ngay = InputBox("Nhập ngày cần lấy thông tin học phí", "Nhập", DateTime.Now.ToString("dd/MM/yyyy"))
+            Dim ngay = InputBox("Nhập ngày cần lấy thông tin học phí", "Nhập", DateTime.Now.ToShortDateString())
             ' Cancelling the InputBox returns an empty string, so this aborts before any change is
             ' made, just as an unparsable date does.
             If Not IsDate(ngay) Then Return
