@@ -19,7 +19,7 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
             If MessageBox.Show("Xác nhận quét thông lệ phí để lấy ghi chú thi. Ghi chú có thể đè vào dữ liệu ghi chú đang có. Xác nhận tiếp tục ??", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                 Exit Sub
             End If
-            Dim dNgayLenDL = InputBox("Nhập ngày cần lấy thông tin học phí", "Nhập", DateTime.Now.ToString("dd/MM/yyyy"), -1, -1)
+            Dim dNgayLenDL = InputBox("Nhập ngày cần lấy thông tin học phí", "Nhập", DateTime.Now.ToShortDateString(), -1, -1)
             If Not IsDate(dNgayLenDL) Then
                 Exit Sub
             End If
