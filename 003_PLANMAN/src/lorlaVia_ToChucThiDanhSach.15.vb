@@ -76,7 +76,7 @@ ORDER BY CONVERT(INT,c.So_bao_danh)", False, ESSConnect.CacheConnect.CacheExpiry
             End If
 
             If MessageBox.Show("Xác nhận quét thông học phí học lại để lấy ghi chú thi. Ghi chú có thể đè vào dữ liệu ghi chú đang có. Xác nhận tiếp tục ??", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
-            Dim ngay = InputBox("Nhập ngày cần lấy thông tin học phí", "Nhập", Date.Now.ToString("dd/MM/yyyy"))
+            Dim ngay = InputBox("Nhập ngày cần lấy thông tin học phí", "Nhập", Date.Now.ToShortDateString())
             If Not IsDate(ngay) Then Exit Sub
 
             SplashScreenManager.ShowForm(Me, GetType(waitForm), False, False, False)
