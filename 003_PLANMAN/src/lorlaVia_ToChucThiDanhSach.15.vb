@@ -168,7 +168,8 @@ And ID_mon = {r("ID_mon")} And ID_sv IN
                     If rowDsHoc_phi.Length = 0 Then
                         Dim rowHocLai() = dtTemp2.Select("ID_sv = '" & row("ID_sv") & "'")
                         If rowHocLai.Length > 0 And Lan_thi = 1 Then
-                            Ghi_chu_thi1 = rowHocLai(0)("Ghi_chu_thi").ToString.Trim.Replace("NHPHL", "") & "NHPHL"
+                            Ghi_chu_thi1 = rowHocLai(0)("Ghi_chu_thi").ToString.Trim.Replace("NHPHL", "").TrimEnd(","c, " "c)
+                            Ghi_chu_thi1 = If(Ghi_chu_thi1 = "", "NHPHL", Ghi_chu_thi1 & ",NHPHL")
                         Else
                             Ghi_chu_thi1 = "NHPHL"
                         End If
