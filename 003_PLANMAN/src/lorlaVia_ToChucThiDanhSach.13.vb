@@ -43,7 +43,7 @@ And ID_mon = {rowThi("ID_mon")} And ID_sv IN
                     Try
                         dtGhiChu = Connect.SelectTable("select a.ID_sv,a.ID_bien_lai,a.Hoc_ky,a.Nam_hoc,b.ID_mon_tc ID_mon,b.So_tien from ACC_BienLaiThu a inner join ACC_BienLaiThuChiTiet b ON a.ID_bien_lai=b.ID_bien_lai inner join dmLoaiThuChi c ON b.ID_thu_chi=c.ID_thu_chi where a.Ngay_thu <='" & CDate(dNgayLenDL).ToString("yyyy-MM-dd") & "' and Hoc_ky=" & luHocKy.EditValue & " and Nam_hoc='" & luNamHoc.Text.Replace("'", "''") & "' and a.Thu_chi=1 and (c.Thi_lai=1 or c.Thi_cai_thien=1) and Huy_phieu=0 and (b.ID_mon=" & rowThi("ID_mon").ToString & " or b.ID_mon_tc= " & rowThi("ID_mon").ToString & ") and a.ID_sv IN (Select ID_sv FROM dbo.MARK_TochucThiChiTiet_TC WHERE ID_thi = " & rowThi("ID_thi").ToString & ")", False, CacheConnect.CacheExpiryTime.FiveMinutes)
                     Catch ex As Exception
-                        Return
+                        Throw
                     End Try
                 End If
 
