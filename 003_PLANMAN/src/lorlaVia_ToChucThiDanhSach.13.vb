@@ -177,6 +177,7 @@ ORDER BY {strOrderBy}", False, CacheConnect.CacheExpiryTime.FiveMinutes)
                     Dim optionsExcel As New XlsxExportOptionsEx()
                     Dim rpStream As New MemoryStream
                     siReport.ExportToXlsx(rpStream, optionsExcel)
+                    rpStream.Position = 0
                     workbook.LoadFromStream(rpStream)
                     Dim worksheet As Worksheet = workbook.Worksheets()(0)
                     worksheet.Name = TenSheetHopLe(workbookMain, iRow("So_phong") & "-" & iRow("Ten_mon"))
