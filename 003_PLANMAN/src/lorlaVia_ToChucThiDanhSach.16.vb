@@ -276,7 +276,7 @@ WHERE b.ID_phong_thi = {0}" & IIf(tgInLocBoSinhVienGhiChuThi.Checked, " AND ISNU
                     ' Exports the room report to XLSX in memory so Spire.XLS can load it as a
                     ' worksheet.
                     xtraRpt.ExportToXlsx(mStream, [option])
-
+                    mStream.Position = 0
                     temp_Book.LoadFromStream(mStream)
                     Dim workSheet As Worksheet = temp_Book.Worksheets(0)
                     ' By this point Ten_lop already holds the joined class list. The sheet is
