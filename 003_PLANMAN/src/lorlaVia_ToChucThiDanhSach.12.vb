@@ -62,8 +62,9 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
                     isUpdatingCellValue = False
                 End If
             End If
-            ' For the term, year and period columns, a numeric value is written, an empty value
-            ' clears the column to null, and anything else is reverted.
+            ' For the term, year and period columns, a numeric value (for the year also a school
+            ' year such as 2024-2025) is written, an empty value clears the column to null, and
+            ' anything else is reverted.
             If e.Column.FieldName = "Hoc_ky_diem" And isUpdatingCellValue = False Then
                 Dim Hoc_ky_diem As String = grvDanhSachChiTiet.GetDataRow(rowHandle)("Hoc_ky_diem").ToString
                 If IsNumeric(Hoc_ky_diem) = True Then
@@ -92,7 +93,7 @@ Partial Public Class lorlaVia_ToChucThiDanhSach
             End If
             If e.Column.FieldName = "Nam_hoc_diem" And isUpdatingCellValue = False Then
                 Dim Nam_hoc_diem As String = grvDanhSachChiTiet.GetDataRow(rowHandle)("Nam_hoc_diem").ToString
-                If IsNumeric(Nam_hoc_diem) = True Then
+                If IsNumeric(Nam_hoc_diem) OrElse IsNienKhoa(Nam_hoc_diem) Then
                     Dim tra As DialogResult = MessageBox.Show("Xác nhận cập nhật năm học điểm cho thí sinh này ?", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                     If tra = DialogResult.Yes Then
                         Dim arg(0) As SqlClient.SqlParameter
