@@ -542,4 +542,76 @@ Public Class ExamOrganisationTests
             DeleteExam(ids)
         End Try
     End Sub
+
+    ' A workbook whose Nam_hoc_diem column holds the school year of the marks (start-dash-end, as stored) is
+    ' imported: the candidate is added with that year.
+    <Fact>
+    Public Sub ToChucThiDanhSach_ImportsACandidateWithTheSchoolYearOfItsMarks()
+        Dim ids = NewExam()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tct_import_nam.xlsx")
+        Using pkg As New OfficeOpenXml.ExcelPackage()
+            Dim ws = pkg.Workbook.Worksheets.Add("SV")
+            Dim cells = {"Ma_sv", "So_bao_danh", "Ghi_chu_thi", "Nam_hoc_diem", "TCT4", "004", "", NamHoc}
+            For i = 0 To cells.Length - 1
+                ws.Cells(i \ 4 + 1, i Mod 4 + 1).Value = cells(i)
+            Next
+            pkg.SaveAs(New IO.FileInfo(file))
+        End Using
+        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'TCT4', N'TCT4', N'Phan Văn Dũng')")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (N'TCT4', " & ids(3) & ")")
+        Try
+            Using frm = OpenExam(), m As New Modal(Sub(f)
+                                                      Dim d = TryCast(f, frmImport)
+                                                      If d IsNot Nothing Then
+                                                          d.btnImport.PerformClick()
+                                                          d.cmbChonFile.SelectedIndex = 0
+                                                          d.btnDong_bo.PerformClick()
+                                                          Return
+                                                      End If
+                                                      Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
+                                                      Dim open = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+                                                      If open IsNot Nothing Then all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                                      Dim press = If(open, all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes"))
+                                                      If press IsNot Nothing Then press.PerformClick()
+                                                  End Sub)
+                frm.btnImportExcel.PerformClick()
+            End Using
+            Assert.Equal(NamHoc, Connect.ExecuteScalar("SELECT Nam_hoc_diem FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " AND ID_sv = N'TCT4'"))
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'TCT4'")
+            Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'TCT4'")
+            DeleteExam(ids)
+        End Try
+    End Sub
+
+    ' A retake candidate without a paid retake fee whose note already holds another marker (TCT1 owes fees: NHP)
+    ' gets the retake marker after a comma.
+    <Theory>
+    <InlineData("btnQuetGhiChuThi")>
+    <InlineData("btnQuetGhiChuThi_hocphihoclai")>
+    Public Sub ToChucThiDanhSach_ScanItem_AddsTheRetakeMarkerAfterTheNote(item As String)
+        Dim ids = NewExam()
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky) VALUES (" & ids(0) & ", 9046)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & monTc & ", N'TCT-HL')")
+        Connect.Execute("UPDATE MARK_TochucThiChiTiet_TC SET ID_loai_doi_tuong_thi = 0, Ghi_chu_thi = N'NHP' WHERE ID_thi = " & ids(1) & " AND ID_sv = N'TCT1'")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_lop_tc, ID_sv, Hoc_lai, Hoc_phi_theo_hoc_phan, Chot_hp, Locked_DuocThu, Duyet, Huy_dang_ky) VALUES (" & lopTc & ", N'TCT1', 1, 500000, 1, 1, 1, 0)")
+        Connect.Execute("INSERT INTO ACC_TongHopCongNoHocPhi (ID_sv, Thieu_thua) VALUES (N'TCT1', 800000)")
+        Try
+            Using frm = OpenExam(), m As New Modal(Sub(f)
+                                                      Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                      If box IsNot Nothing Then box.Text = Date.Today.ToShortDateString()
+                                                      If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick()
+                                                  End Sub)
+                frm.BarManager1.Items.Cast(Of DevExpress.XtraBars.BarItem)().Single(Function(i) i.Name = item).PerformClick()
+            End Using
+            Assert.Equal("NHP,NHPHL", Connect.ExecuteScalar("SELECT Ghi_chu_thi FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " AND ID_sv = N'TCT1'"))
+        Finally
+            Connect.Execute("DELETE FROM ACC_TongHopCongNoHocPhi WHERE ID_sv = N'TCT1'")
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
+            DeleteExam(ids)
+        End Try
+    End Sub
 End Class
