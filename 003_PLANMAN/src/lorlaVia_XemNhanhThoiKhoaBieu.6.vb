@@ -115,7 +115,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                             grvDanhSachLopSuKien.SetRowCellValue(index, columnName, ma_phong)
 
                             For i As Integer = 0 To dtSk.Count - 1
-                                If dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk Then
+                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso CoTheSuaSk(dtSk.Item(i)) Then
                                     dtSk.Item(i)("ID_phong") = id_phong
                                     UpdateSk(dtSk.Item(i))
                                 End If
@@ -142,7 +142,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                             grvDanhSachLopSuKien.SetRowCellValue(index, "Tu_nam", drDragValue("Nam"))
                             grvDanhSachLopSuKien.SetRowCellValue(index, "Tu_ngay", drDragValue("Tu_ngay"))
                             For i As Integer = 0 To dtSk.Count - 1
-                                If dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk Then
+                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso CoTheSuaSk(dtSk.Item(i)) Then
                                     dtSk.Item(i)("Tu_tuan") = tuan_thu
                                     dtSk.Item(i)("Tu_nam") = drDragValue("Nam")
                                     dtSk.Item(i)("Tu_ngay") = drDragValue("Tu_ngay")
@@ -155,7 +155,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                             grvDanhSachLopSuKien.SetRowCellValue(index, "Den_ngay", drDragValue("Den_ngay"))
 
                             For i As Integer = 0 To dtSk.Count - 1
-                                If dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk Then
+                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso CoTheSuaSk(dtSk.Item(i)) Then
                                     dtSk.Item(i)("Den_tuan") = tuan_thu
                                     dtSk.Item(i)("Den_nam") = drDragValue("Nam")
                                     dtSk.Item(i)("Den_ngay") = drDragValue("Den_ngay")
