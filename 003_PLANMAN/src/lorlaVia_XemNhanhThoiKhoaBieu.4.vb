@@ -80,6 +80,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             Dim luTuTuan As LookUpEdit = sender
             ' A cleared or non-numeric week leaves the row unchanged.
             If Not IsNumeric(luTuTuan.EditValue) Then Exit Sub
+            If SuKienBiKhoa(grvDanhSachLopSuKien.GetFocusedDataRow()) Then Exit Sub
             ' The handler is detached so the SetFocusedRowCellValue calls below do not re-enter
             ' CellValueChanged. It is attached again after UpdateSk, or in the catch block on error.
             RemoveHandler grvDanhSachLopSuKien.CellValueChanged, AddressOf grvDanhSachLopSuKien_CellValueChanged
