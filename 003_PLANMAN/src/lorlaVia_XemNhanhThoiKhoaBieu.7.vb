@@ -83,7 +83,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             For index = 0 To dtSuKienLopHocPhan.Count - 1
                 ' This is the same rule as for the day: ticked rows plus rows with the focused ID
                 ' get the period and are saved.
-                If dtSuKienLopHocPhan(index)("Chon") Or dtSuKienLopHocPhan(index)("ID") = rowFocus("ID") Then
+                If dtSuKienLopHocPhan(index)("Chon") Or (dtSuKienLopHocPhan(index)("ID") = rowFocus("ID") And (rowFocus("ID") <> 0 Or dtSuKienLopHocPhan(index).Row Is rowFocus)) Then
                     dtSuKienLopHocPhan(index)("Tiet") = luTiet.EditValue
                     UpdateSk(dtSuKienLopHocPhan(index))
 
