@@ -241,4 +241,29 @@ Public Class ExamOrganisationReportTests
             DeleteNumberedExam(ids)
         End Try
     End Sub
+
+    ' BRILERIX's grading sheet by bag leaves out a candidate who has no bag yet and prints the bagged ones.
+    <Fact>
+    Public Sub ToChucThiDongTui_BRILERIX_GradingSheetByBag_LeavesOutACandidateWithoutABag()
+        Dim ids = NewNumberedExam()
+        Dim saved = mdlCommon.gMa_truong
+        Try
+            Connect.Execute("UPDATE MARK_TochucThiChiTiet_TC SET Tui_so = NULL WHERE ID_sv = N'TCT3'")
+            Assert.True(Program.SignIn("admin"))
+            mdlCommon.gMa_truong = "BRILERIX"
+            Using frm As New lorlaVia_ToChucThiDongTui()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.grvDanhSach.SelectRow(0)
+                frm.grvDanhSachPhong.SelectRow(0)
+                Dim texts = Preview(frm, "print_BangChamThiTheoSoPhach")
+                Assert.Contains("PH1", texts)
+                Assert.DoesNotContain("PH3", texts)
+            End Using
+        Finally
+            mdlCommon.gMa_truong = saved
+            DeleteNumberedExam(ids)
+        End Try
+    End Sub
 End Class

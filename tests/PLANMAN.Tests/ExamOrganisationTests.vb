@@ -585,6 +585,28 @@ Public Class ExamOrganisationTests
         End Try
     End Sub
 
+    ' Editing an exam keeps the number of rooms it has stored.
+    <Fact>
+    Public Sub ToChucThiDanhSach_EditingAnExam_KeepsItsNumberOfRooms()
+        Dim ids = NewExam()
+        Try
+            Connect.Execute("UPDATE MARK_TochucThi_TC SET So_phong_thi = 3 WHERE ID_thi = " & ids(1))
+            Using frm = OpenExam()
+                Using m As New Modal(Sub(f)
+                                         Dim d = TryCast(f, lorlaVia_ToChucThiAddEdit)
+                                         If d Is Nothing Then Return
+                                         d.txtGhiChu.Text = "Thi tập trung"
+                                         d.btnLuu.PerformClick()
+                                     End Sub)
+                    frm.btnSuaToChucThi.PerformClick()
+                End Using
+            End Using
+            Assert.Equal(3, CInt(Connect.ExecuteScalar("SELECT So_phong_thi FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1))))
+        Finally
+            DeleteExam(ids)
+        End Try
+    End Sub
+
     ' A retake candidate without a paid retake fee whose note already holds another marker (TCT1 owes fees: NHP)
     ' gets the retake marker after a comma.
     <Theory>
@@ -612,6 +634,45 @@ Public Class ExamOrganisationTests
             Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc)
             Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc)
             DeleteExam(ids)
+        End Try
+    End Sub
+
+    ' A class exam saved with no room ticked, when the user answers No to going on, is not kept.
+    <Fact>
+    Public Sub ToChucThiChonPhong_NoRoomTicked_AnsweringNo_KeepsNoExam()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT05', N'Môn thi không phòng')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ thi không phòng')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa thi không phòng')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành thi không phòng', 0)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'TCT-NP', " & idHe & ", " & idKhoa & ", " & idCn & ", 9902, 45, N'" & NamHoc & "', 0)")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu) VALUES (9902, " & idMon & ", 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiChonPhong(), answer As New Dialogs("No")
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = Year
+                Dim he = frm.TrvLop_ChuanHoa1.trvLop.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = idHe)
+                frm.TrvLop_ChuanHoa1.trvLop.SelectedNode = he.Nodes(0).Nodes(0).Nodes(0)
+                frm.cmbID_mon.SelectedValue = idMon
+                frm.cmbDot_thi.SelectedItem = "2"
+                frm.cmbLan_thi.SelectedItem = "1"
+                frm.cmbCap_tiet.SelectedItem = "3"
+                frm.dtpNgay_thi.Value = New Date(Year, 6, 10)
+                frm.dtpNgay_thi.Checked = True
+                frm.btnSave.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("chưa chọn phòng thi"))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_ToChucThi_NienChe WHERE ID_lop = " & idLop)))
+        Finally
+            Connect.Execute("DELETE FROM Mark_ToChucThiChiTiet_NienChe WHERE ID_thi IN (SELECT ID_thi FROM MARK_ToChucThi_NienChe WHERE ID_lop = " & idLop & ")")
+            Connect.Execute("DELETE FROM MARK_ToChucThi_NienChe WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9902")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
         End Try
     End Sub
 End Class
