@@ -84,7 +84,7 @@ Public Class lorlaVia_ThamSoGiaoViens
             Dim _dt As DataTable = Connect.SelectTable("SELECT * FROM ML_ThamSoGiaoVienUuTiens WHERE ID_cb = '" & _drv("ID_cb") & "'", False, CType(300, CacheConnect.CacheExpiryTime))
             If _dt.Rows.Count = 0 Or _dtChons.Rows.Count > 0 Then
                 Dim _ThamSoPhamVi As New ThamSoHocThuatThoiKhoaBieus.ThamSoPhamVi
-                Dim _frm As New lorlaVia_XacDinhPhamVi(JsonConvert.SerializeObject(_ThamSoPhamVi))
+                Using _frm As New lorlaVia_XacDinhPhamVi(JsonConvert.SerializeObject(_ThamSoPhamVi))
                 _frm.StartPosition = FormStartPosition.CenterScreen
                 _frm.ShowDialog()
                 If _frm.Tag Then
@@ -111,13 +111,14 @@ Public Class lorlaVia_ThamSoGiaoViens
                     End If
                     Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End If
+                End Using
             Else
                 Dim _frm As New lorlaVia_ThamSoGiaoVienUuTiens(_drv("ID_cb"))
                 _frm.StartPosition = FormStartPosition.CenterScreen
                 _frm.ShowDialog()
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -226,7 +227,7 @@ Public Class lorlaVia_ThamSoGiaoViens
                 Thongbao("Hoàn thành!!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub btnPhamViPhong_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles btnPhamViPhong.ButtonClick
@@ -283,7 +284,7 @@ Public Class lorlaVia_ThamSoGiaoViens
                 Thongbao("Hoàn thành!!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
