@@ -241,6 +241,7 @@ Partial Class lorlaVia_ThamSoGiaoViens
         Me.isPham_vi_mon.Caption = "Có dữ liệu"
         Me.isPham_vi_mon.FieldName = "isPham_vi_mon"
         Me.isPham_vi_mon.Name = "isPham_vi_mon"
+        Me.isPham_vi_mon.OptionsColumn.ReadOnly = True
         Me.isPham_vi_mon.Visible = True
         '
         'BandedGridColumn4
@@ -267,6 +268,7 @@ Partial Class lorlaVia_ThamSoGiaoViens
         Me.isPham_vi_phong.Caption = "Có dữ liệu"
         Me.isPham_vi_phong.FieldName = "isPham_vi_phong"
         Me.isPham_vi_phong.Name = "isPham_vi_phong"
+        Me.isPham_vi_phong.OptionsColumn.ReadOnly = True
         Me.isPham_vi_phong.Visible = True
         '
         'GridColumn5
