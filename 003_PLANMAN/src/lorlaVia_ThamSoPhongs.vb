@@ -24,6 +24,7 @@ dbo.dmTANG d ON d.ID_TANG = a.ID_tang
 ORDER BY a.ID_co_so, c.Ten_nha, d.Ten_tang, a.So_phong", False, CacheConnect.CacheExpiryTime.FiveMinutes)
             grcDanhSachPhong.DataSource = dt
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
 
