@@ -107,6 +107,9 @@ Public Class lorlaVia_ThamSoMonUuTiens
             If Not IsNothing(dr("Json")) Then
                 If dr("Json").ToString() <> "" Then objPham_vi.liPham_vi = JsonConvert.DeserializeObject(Of List(Of ThamSoHocThuatThoiKhoaBieus.CapThuTiet))(dr("Json").ToString())
             End If
+            If Not IsNothing(dr("Ghi_chu")) And dr("ID") <> 0 Then
+                If dr("Ghi_chu").ToString() <> "" Then objPham_vi.Ghi_chu = dr("Ghi_chu").ToString()
+            End If
 
             Dim frm = New lorlaVia_XacDinhPhamVi(JsonConvert.SerializeObject(objPham_vi))
             frm.StartPosition = FormStartPosition.CenterScreen
@@ -115,10 +118,10 @@ Public Class lorlaVia_ThamSoMonUuTiens
             If CType(frm.Tag, Boolean) Then
                 Dim objSua = JsonConvert.DeserializeObject(Of ThamSoHocThuatThoiKhoaBieus.ThamSoPhamVi)(frm.mobjRe)
                 Dim para(6) As SqlClient.SqlParameter
-                ' The row's existing TT and ID_mon are sent to the same insert procedure, so the
-                ' edited rule keeps its order number.
+                ' The row's existing TT and the screen's ID_mon are sent to the same insert
+                ' procedure, so the edited rule keeps its order number.
                 para(0) = New SqlClient.SqlParameter("@TT", dr("TT"))
-                para(1) = New SqlClient.SqlParameter("@ID_mon", dr("ID_mon"))
+                para(1) = New SqlClient.SqlParameter("@ID_mon", mID_mon)
                 para(2) = New SqlClient.SqlParameter("@isGiai_doan", objSua.isGiai_doan)
                 para(3) = New SqlClient.SqlParameter("@Tu_ngay", objSua.Tu_ngay)
                 para(4) = New SqlClient.SqlParameter("@Den_ngay", objSua.Den_ngay)
