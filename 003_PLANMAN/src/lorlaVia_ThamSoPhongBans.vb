@@ -95,6 +95,9 @@ Public Class lorlaVia_ThamSoPhongBans
             If IsNothing(dr("Json")) = False Then
                 If dr("Json").ToString <> "" Then tsDetail.liPham_vi = JsonConvert.DeserializeObject(Of List(Of ThamSoHocThuatThoiKhoaBieus.CapThuTiet))(dr("Json").ToString)
             End If
+            If IsNothing(dr("Ghi_chu")) = False And dr("ID") <> 0 Then
+                If dr("Ghi_chu").ToString <> "" Then tsDetail.Ghi_chu = dr("Ghi_chu").ToString
+            End If
 
             Dim frm As New lorlaVia_XacDinhPhamVi(JsonConvert.SerializeObject(tsDetail))
             frm.StartPosition = FormStartPosition.CenterScreen
