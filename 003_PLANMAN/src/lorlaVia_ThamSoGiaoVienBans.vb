@@ -56,6 +56,7 @@ Public Class lorlaVia_ThamSoGiaoVienBans
                 If dr("Tu_ngay").ToString <> "" Then ts.Tu_ngay = CType(dr("Tu_ngay"), Date)
                 If dr("Den_ngay").ToString <> "" Then ts.Den_ngay = CType(dr("Den_ngay"), Date)
                 If dr("Json").ToString <> "" Then ts.liPham_vi = JsonConvert.DeserializeObject(Of List(Of ThamSoHocThuatThoiKhoaBieus.CapThuTiet))(dr("Json").ToString)
+                ts.Ghi_chu = dr("Ghi_chu").ToString
             End If
             Dim frm As New lorlaVia_XacDinhPhamVi(JsonConvert.SerializeObject(ts))
             frm.StartPosition = FormStartPosition.CenterScreen
