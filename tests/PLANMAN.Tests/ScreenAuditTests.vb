@@ -753,4 +753,64 @@ Public Class ScreenAuditTests
             PlanTests.DeleteTermPlan(namHoc)
         End Try
     End Sub
+    ' A lecturer's busy and priority times (lorlaVia_ThamSoGiaoViens' grid buttons "Phạm vi bận" and "Phạm vi ưu tiên") for
+    ' the focused lecturer, no row ticked: the scope dialog opens and what it confirms is kept for that lecturer. The list's
+    ' subject flag counts only the subjects the lecturer still teaches.
+    <Fact>
+    Public Sub ThamSoGiaoViens_KeepsTheTimesOfTheFocusedLecturer()
+        Const gv As String = "00000000-0000-0000-0000-0000000000da"
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'PV-GV2', N'Giảng viên thời gian')" & vbCrLf &
+                        "INSERT INTO PLAN_GiaoVienMonDay (ID_cb, ID_mon, ID_bm, isDelete) VALUES (N'" & gv & "', 1, 0, 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThamSoGiaoViens()
+                frm.Show()
+                Dim h = RowOf(frm.grvDanhSachGiaoVien, "ID_cb", gv)
+                Assert.False(CBool(frm.grvDanhSachGiaoVien.GetRowCellValue(h, "isPham_vi_mon")))
+                For Each column In {frm.GridColumn3, frm.GridColumn4}
+                    frm.grvDanhSachGiaoVien.FocusedRowHandle = h
+                    DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSachGiaoVien, column), "OK",
+                        Sub(d As lorlaVia_XacDinhPhamVi)
+                            d.txtGhi_chu.Text = "Buổi sáng"
+                            d.btnDuyet.PerformClick()
+                        End Sub)
+                Next
+            End Using
+            For Each table In {"ML_ThamSoGiaoVienBans", "ML_ThamSoGiaoVienUuTiens"}
+                Assert.Equal("Buổi sáng", Connect.ExecuteScalar("SELECT Ghi_chu FROM " & table & " WHERE ID_cb = N'" & gv & "'"))
+            Next
+        Finally
+            Connect.Execute("DELETE FROM ML_ThamSoGiaoVienBans WHERE ID_cb = N'" & gv & "'" & vbCrLf & "DELETE FROM ML_ThamSoGiaoVienUuTiens WHERE ID_cb = N'" & gv & "'" & vbCrLf &
+                            "DELETE FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'" & gv & "'" & vbCrLf & "DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+        End Try
+    End Sub
+
+    ' A lecturer's priority times edited in lorlaVia_ThamSoGiaoVienUuTiens (grid button "Sửa"): the placeholder row of a
+    ' lecturer without conditions keeps the edit as the lecturer's, and a condition edited again shows and keeps its note.
+    <Fact>
+    Public Sub ThamSoGiaoVienUuTiens_EditKeepsTheLecturerAndTheNote()
+        Const gv As String = "00000000-0000-0000-0000-0000000000db"
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'PV-GV3', N'Giảng viên ưu tiên')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThamSoGiaoVienUuTiens(gv)
+                frm.Show()
+                DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSach, frm.GridColumn7), "OK",
+                    Sub(d As lorlaVia_XacDinhPhamVi)
+                        d.txtGhi_chu.Text = "Chiều thứ hai"
+                        d.btnDuyet.PerformClick()
+                    End Sub)
+                Assert.Equal("Chiều thứ hai", Connect.ExecuteScalar("SELECT Ghi_chu FROM ML_ThamSoGiaoVienUuTiens WHERE ID_cb = N'" & gv & "'"))
+                frm.grvDanhSach.FocusedRowHandle = 0
+                DirectoryScreenTests.Steps(Sub() CatalogueScreenTests.PressCell(frm.grvDanhSach, frm.GridColumn7), "OK",
+                    Sub(d As lorlaVia_XacDinhPhamVi)
+                        Assert.Equal("Chiều thứ hai", d.txtGhi_chu.Text)
+                        d.btnDuyet.PerformClick()
+                    End Sub)
+            End Using
+            Assert.Equal("Chiều thứ hai", Connect.ExecuteScalar("SELECT Ghi_chu FROM ML_ThamSoGiaoVienUuTiens WHERE ID_cb = N'" & gv & "'"))
+        Finally
+            Connect.Execute("DELETE FROM ML_ThamSoGiaoVienUuTiens WHERE ID_cb = N'" & gv & "' OR ID_cb IS NULL" & vbCrLf & "DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+        End Try
+    End Sub
 End Class

@@ -260,4 +260,23 @@ Public Class SettingsTests
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
+
+    ' A check of lorlaVia_ThietLapThamSoDanhGiaThichNghi whose value is cleared is saved empty, beside another one edited.
+    <Fact>
+    Public Sub DanhGiaThichNghi_SavesAClearedValueWithTheOthers()
+        Dim ids = {NewId("INSERT INTO Plan_ThamSoDanhGiaThichNghi (Ten_tham_so, Toan_tu, Gia_tri, isActive) VALUES (N'ST-trống', N'=', 1, 0)"),
+                   NewId("INSERT INTO Plan_ThamSoDanhGiaThichNghi (Ten_tham_so, Toan_tu, Gia_tri, isActive) VALUES (N'ST-sửa', N'<=', 1, 0)")}
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThietLapThamSoDanhGiaThichNghi()
+                frm.Show()
+                Dim view = frm.grvDanhSach
+                view.SetRowCellValue(Enumerable.Range(0, view.DataRowCount).First(Function(r) CInt(view.GetRowCellValue(r, "ID")) = ids(0)), "Gia_tri", DBNull.Value)
+                EditAndSave(view, ids(1), "Gia_tri", 2.5, frm.btnCapNhap)
+            End Using
+            Assert.Equal({"", "2.5"}, ids.Select(Function(i) Convert.ToString(Connect.ExecuteScalar("SELECT Gia_tri FROM Plan_ThamSoDanhGiaThichNghi WHERE ID = " & i), Globalization.CultureInfo.InvariantCulture)).ToArray())
+        Finally
+            Connect.Execute("DELETE FROM Plan_ThamSoDanhGiaThichNghi WHERE ID IN (" & ids(0) & ", " & ids(1) & ")")
+        End Try
+    End Sub
 End Class
