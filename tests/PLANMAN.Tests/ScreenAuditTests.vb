@@ -754,12 +754,12 @@ Public Class ScreenAuditTests
         End Try
     End Sub
     ' A lecturer's busy and priority times (lorlaVia_ThamSoGiaoViens' grid buttons "Phạm vi bận" and "Phạm vi ưu tiên") for
-    ' the focused lecturer, no row ticked: the scope dialog opens and what it confirms is kept for that lecturer. The list's
-    ' subject flag counts only the subjects the lecturer still teaches.
+    ' the focused lecturer, no row ticked: the scope dialog opens and what it confirms is kept for that lecturer alone. The
+    ' list's subject flag counts only the subjects the lecturer still teaches.
     <Fact>
     Public Sub ThamSoGiaoViens_KeepsTheTimesOfTheFocusedLecturer()
-        Const gv As String = "00000000-0000-0000-0000-0000000000da"
-        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'PV-GV2', N'Giảng viên thời gian')" & vbCrLf &
+        Const gv As String = "00000000-0000-0000-0000-0000000000da", other As String = "00000000-0000-0000-0000-0000000000dc"
+        Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'PV-GV2', N'Giảng viên thời gian'), (N'" & other & "', N'PV-GV4', N'Giảng viên khác')" & vbCrLf &
                         "INSERT INTO PLAN_GiaoVienMonDay (ID_cb, ID_mon, ID_bm, isDelete) VALUES (N'" & gv & "', 1, 0, 1)")
         Try
             Assert.True(Program.SignIn("admin"))
@@ -778,10 +778,11 @@ Public Class ScreenAuditTests
             End Using
             For Each table In {"ML_ThamSoGiaoVienBans", "ML_ThamSoGiaoVienUuTiens"}
                 Assert.Equal("Buổi sáng", Connect.ExecuteScalar("SELECT Ghi_chu FROM " & table & " WHERE ID_cb = N'" & gv & "'"))
+                Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM " & table & " WHERE ID_cb = N'" & other & "'")))
             Next
         Finally
-            Connect.Execute("DELETE FROM ML_ThamSoGiaoVienBans WHERE ID_cb = N'" & gv & "'" & vbCrLf & "DELETE FROM ML_ThamSoGiaoVienUuTiens WHERE ID_cb = N'" & gv & "'" & vbCrLf &
-                            "DELETE FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'" & gv & "'" & vbCrLf & "DELETE FROM PLAN_GiaoVien WHERE ID_cb = N'" & gv & "'")
+            Connect.Execute("DELETE FROM ML_ThamSoGiaoVienBans WHERE ID_cb IN (N'" & gv & "', N'" & other & "')" & vbCrLf & "DELETE FROM ML_ThamSoGiaoVienUuTiens WHERE ID_cb IN (N'" & gv & "', N'" & other & "')" & vbCrLf &
+                            "DELETE FROM PLAN_GiaoVienMonDay WHERE ID_cb = N'" & gv & "'" & vbCrLf & "DELETE FROM PLAN_GiaoVien WHERE ID_cb IN (N'" & gv & "', N'" & other & "')")
         End Try
     End Sub
 
