@@ -343,7 +343,7 @@ labv:
 
     ''' <summary>
     ''' Returns an empty string when the change was saved. Otherwise it returns the message to show,
-    ''' and the session's week, year and date fields are restored.
+    ''' and the session's week, year, date and period-count fields are restored.
     ''' </summary>
     Private Function DoiTuan(ID As Integer, Tu_nam As Integer, Den_nam As Integer, Tu_tuan As Integer, Den_tuan As Integer, So_tiet As Integer) As String
         Dim myID As Integer = ID
@@ -419,6 +419,9 @@ labv:
                     sk0.Den_nam = Den_nam_0
                     sk0.Tu_ngay = Tu_ngay_0
                     sk0.Den_ngay = Den_ngay_0
+                    sk0.Tu_tuan_trong_dot = Tu_tuan_trong_dot_0
+                    sk0.Den_tuan_trong_dot = Den_tuan_trong_dot_0
+                    sk0.So_tiet = So_tiet_0
                     Return $"Lịch thứ {sk0.Thu + 2} trùng với lịch nghỉ toàn trường"
                 End If
             End If
