@@ -176,6 +176,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                     ' The total is recalculated only when the row's So_tiet_da_xep cell holds a
                     ' number.
                     If IsNumeric(grvSuKien.GetFocusedDataRow("So_tiet_da_xep")) Then UpdateTietDaXep(objSuKien)
+                    LoadLich()
                     LoadLichGiaoVien(GetTuanThuByID_kh(mID_kh_tuan), objSuKien.ID_cb)
                 End If
                 If grvSuKien.FocusedColumn.FieldName = "So_phong" Then
