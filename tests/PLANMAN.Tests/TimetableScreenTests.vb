@@ -436,4 +436,47 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
+    ' Screen 203's "Xếp lịch theo phạm vi" (lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi) on the credit class's period, weeks 1
+    ' to lastWeek, as the button opens it.
+    Private Shared Function OpenPhamVi(tc As Integer(), week1 As Integer, lastWeek As Integer) As lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
+        Dim frm As New lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi(New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 2030, 2030, 1, lastWeek, 1, False), Nothing, 0, week1)
+        frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tu_nam = 2030 : frm.Den_nam = 2030
+        frm.Tuan_thu = 1 : frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = lastWeek : frm.Quyen = mdlCommon.CheckQuyen(70102)
+        frm.Show()
+        frm.grvSuKien.FocusedRowHandle = -1
+        frm.grvSuKien.FocusedRowHandle = 0
+        Return frm
+    End Function
+
+    ' Its split at the session's last week leaves nothing to split off and is refused; at week 2 the session keeps weeks 1-2
+    ' and a new one takes week 3.
+    <Fact>
+    Public Sub XepLichTheoPhamVi_SplittingASessionAtItsLastWeekIsRefused()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & ids(0) & ", 3, '2030-09-17', '2030-09-23')")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_tuan = 3, Den_ngay = '2030-09-23' WHERE ID_lop_tc = " & tc(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim week = "3"
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim t = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                              If t IsNot Nothing Then t.Text = week
+                                                              Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) "Yes,OK".Split(","c).Contains(x.Text.Replace("&", "")))
+                                                              If b IsNot Nothing Then b.PerformClick()
+                                                              Return b IsNot Nothing
+                                                          End Function), frm = OpenPhamVi(tc, ids(1), 3)
+                frm.btnMnNgatSuKien.PerformClick()
+                Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
+                week = "2"
+                frm.btnMnNgatSuKien.PerformClick()
+                Dim rows = Connect.SelectTable("SELECT Tu_tuan, Den_tuan FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY Tu_tuan").Rows.Cast(Of DataRow)()
+                Assert.Equal({"1-2", "3-3"}, rows.Select(Function(r) r(0) & "-" & r(1)))
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
