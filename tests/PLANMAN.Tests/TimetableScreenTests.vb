@@ -479,4 +479,33 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
+
+    ' Its week or period-count edit refused for a clash (stretching week 1 to week 2, where its lecturer teaches another
+    ' class at that time; 4 periods on week 1, whose Tuesday is a school holiday) leaves the session in memory as it was,
+    ' where the next save would take it from.
+    <Fact>
+    Public Sub XepLichTheoPhamVi_ARefusedWeekOrPeriodChangeLeavesTheSessionAsItWas()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_tuan = 1, Den_ngay = '2030-09-04' WHERE ID_lop_tc = " & tc(3))
+        Connect.Execute("INSERT INTO PLAN_NgayNghiLe (Ten_ngay_nghi_le, Tu_ngay, Den_ngay) VALUES (N'Nghỉ TKB', '2030-09-03', '2030-09-03')")
+        Dim other = AddClassInTheRoom(ids, tc, 1, 2, 2, "2030-09-11", "2030-09-11")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & Guid.NewGuid().ToString() & "', ID_phong = NULL WHERE ID_lop_tc IN (" & tc(3) & ", " & other(1) & ")")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_phong = " & tc(4) & " WHERE ID_lop_tc = " & tc(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(), frm = OpenPhamVi(tc, ids(1), 2)
+                Dim sk = frm.grvSuKien
+                Dim s = frm.mListSuKien.Single(Function(x) x.ID_lop_tc = tc(3))
+                sk.SetRowCellValue(sk.FocusedRowHandle, "Den_tuan", 2)
+                Assert.Equal("1 1", s.Den_tuan & " " & s.Den_tuan_trong_dot)
+                sk.SetRowCellValue(sk.FocusedRowHandle, "So_tiet", 4)
+                Assert.Equal(3, s.So_tiet)
+                Assert.Equal(2, answer.Seen.Count)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_NgayNghiLe WHERE Ten_ngay_nghi_le = N'Nghỉ TKB'")
+            DropXepLich(ids, tc, other)
+        End Try
+    End Sub
 End Class
