@@ -330,4 +330,63 @@ Public Class CreditTimetableReportTests
             DropData(ids, tc, gv, d)
         End Try
     End Sub
+
+    ' Only the first class is chosen; a session of another class starts within its later periods in the same room.
+    <Fact>
+    Public Sub KiemTraLichTrung_ListsARoomClashWithALaterStartingSessionOfAClassNotChosen()
+        Dim ids = TimetableGridTests.MakePlan(2029)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim lop2 = Ins("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, 0)")
+        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & tc(2) & ", N'TKB-TC.2', N'" & lop2 & "', 2, 0, 0, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & ltc & ", 1, 2, 2, 1, 1, 2029, 2029, " & tc(4) & ", '2029-09-04', '2029-09-04')")
+        Dim clashes As String = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = Open(ids, tc), answer As New TimetableGridTests.Modals(Function(f)
+                                                                                  Dim k = TryCast(f, lorlaVia_ThongKeTrungSuKien)
+                                                                                  If k Is Nothing Then Return False
+                                                                                  k.cmbLop.EditValue = ids(4).ToString()
+                                                                                  k.btnTongHopTrungPhamVi.PerformClick()
+                                                                                  clashes = String.Join(",", CType(k.grcTrungPhongHoc.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_lop_tc").ToString & ":" & r("Dien_giai").ToString))
+                                                                                  Return False
+                                                                              End Function)
+                frm.mnKiemTraLichTrung.PerformClick()
+            End Using
+            Assert.Equal("TKB-TC.1:Sự kiện check,TKB-TC.2:Sự kiện trùng", clashes)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ltc & vbCrLf & "DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc & vbCrLf & "DELETE FROM STU_Lop WHERE ID_lop = " & lop2)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    ' A holiday on the Tuesday of week 1 meets the Tuesday sessions (no lecturer) of three classes: the check lists the chosen
+    ' class's only, and with no class chosen every class's, one without an administrative class too.
+    <Fact>
+    Public Sub LichTrungNgayNghiLe_ListsTheSessionsOfTheChosenClass_OrOfEveryClassWhenNoneIsChosen()
+        Dim ids = TimetableGridTests.MakePlan(2029)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim lop2 = Ins("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, 0)")
+        Dim nghi = Ins("INSERT INTO PLAN_NgayNghiLe (Ten_ngay_nghi_le, Tu_ngay, Den_ngay) VALUES (N'Nghỉ G', '2029-09-04', '2029-09-04')")
+        ' the third class has no administrative class
+        Dim sessions = {ids(4), lop2, 0}.Select(Function(l, i) New ESS.Bussines.Su_kienModel With {.ID = i + 1, .ID_lop_tc = i + 1, .ID_lops = If(l = 0, New List(Of Integer), New List(Of Integer) From {l}), .ID_cb = "0", .Thu = 1, .Tiet = 0, .So_tiet = 3, .Tu_tuan = 1, .Den_tuan = 2, .isXep = True}).ToList()
+        Dim classes = {"TKB-TC.1", "TKB-TC.2", "TKB-TC.3"}.Select(Function(n, i) New ESS.Bussines.LopTinChiModel With {.ID_lop_tc = i + 1, .Ten_lop_tc = n}).ToList()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeLichTrungNgayNghiLe(sessions, classes, tc(0), 1, "2029-2030"), answer As New Dialogs()
+                frm.Show()
+                frm.cmbLop.EditValue = ids(4).ToString()
+                frm.btnTongHopTrungPhamVi.PerformClick()
+                Assert.Equal({"TKB-TC.1"}, CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_lop_tc").ToString()))
+                ' no class chosen: every class's sessions
+                frm.cmbLop.EditValue = ""
+                frm.btnTongHopTrungPhamVi.PerformClick()
+                Assert.Equal({"TKB-TC.1", "TKB-TC.2", "TKB-TC.3"}, CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("Ten_lop_tc").ToString()).OrderBy(Function(n) n))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_NgayNghiLe WHERE ID = " & nghi & vbCrLf & "DELETE FROM STU_Lop WHERE ID_lop = " & lop2)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
 End Class
