@@ -551,4 +551,43 @@ Public Class StatisticsTests
             DeleteRegistrations(ids)
         End Try
     End Sub
+
+    ' The class is a year further on, so the subject of term 1 lies behind it. TK1 failed it and passed it when taking it
+    ' again (two mark records), TK2 failed it; TK1 also has two passing mark records of a subject of a later term.
+    <Fact>
+    Public Sub ThongKeDuBaoDangKy_CountsAsRetakesOnlyTheStudentsWhoseBestGradeIsAFail()
+        Dim ids = NewRegistrations()
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & NamHoc & "')")
+        Dim idMon2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TK02', N'Môn thống kê 2')")
+        Connect.Execute("UPDATE STU_Lop SET ID_dt = 9907, Nien_khoa = N'" & (Year - 1) & "-" & (Year + 3) & "' WHERE ID_lop = " & ids(4))
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (9907, " & ids(1) & ", 1, 3), (9907, " & idMon2 & ", 5, 2)")
+        Dim marks = {"TK1|" & ids(1) & "|F", "TK1|" & ids(1) & "|B", "TK2|" & ids(1) & "|F", "TK1|" & idMon2 & "|A", "TK1|" & idMon2 & "|A"}
+        Dim idDiems = marks.Select(Function(m)
+                                       Dim p = m.Split("|"c)
+                                       Dim idDiem = NewId("INSERT INTO MARK_Diem_TC (ID_sv, ID_mon, ID_dt) VALUES (N'" & p(0) & "', " & p(1) & ", 9907)")
+                                       Connect.Execute("INSERT INTO MARK_DiemThi_TC (ID_diem, Diem_chu, Lan_thi) VALUES (" & idDiem & ", N'" & p(2) & "', 1)")
+                                       Return idDiem
+                                   End Function).ToList()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeDuBaoDangKy(), answer As New Dialogs()
+                frm.Show()
+                frm.luDot.EditValue = ids(0)
+                frm.luID_he.EditValue = ids(6)
+                frm.luID_lop.Properties.View.SelectRow(0)
+                frm.luID_lop.EditValue = "TK-LOP"
+                frm.cmdThongKe.PerformClick()
+                Assert.Empty(answer.Seen)
+                Dim row = CType(frm.grcDanhSach.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                Assert.Equal({"TK01", "0", "1"}, {row("Ky_hieu"), row("Dung_tien_do").ToString(), row("Hoc_lai").ToString()})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM MARK_DiemThi_TC WHERE ID_diem IN (" & String.Join(",", idDiems) & ")")
+            Connect.Execute("DELETE FROM MARK_Diem_TC WHERE ID_diem IN (" & String.Join(",", idDiems) & ")")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9907")
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon2)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
 End Class
