@@ -408,8 +408,16 @@ Public Class StatisticsTests
                 Assert.Contains(answer.Seen, Function(s) s.Contains("Thống kê thành công"))
                 Dim row = CType(frm.grcDanhSachHocPhan.DataSource, DataView).Cast(Of DataRowView)().Single()
                 Assert.Equal({"TK01", "1"}, {row("Ky_hieu"), row("Tong_so_sinhvien").ToString()})
+                ' the count is saved, the number of classes to open is changed in the list, and the count is saved again
+                frm.cmdLuu_Duyet.PerformClick()
+                row("So_lop_mo") = 3
+                frm.cmdLuu_Duyet.PerformClick()
+                Assert.Equal(2, answer.Seen.Where(Function(s) s.Contains("Cập nhật thành công")).Count())
             End Using
+            Assert.Equal("3", Connect.ExecuteScalar("SELECT So_lop_mo FROM PLAN_ThongKe_HocLaiCaiThien_TheoCoSo WHERE ID_ky_dang_ky = " & ids(0) & " AND ID_mon = " & ids(1)).ToString())
         Finally
+            Connect.Execute("DELETE FROM PLAN_ThongKe_HocLaiCaiThien_TheoCoSo_SUB WHERE ID_ky_dang_ky = " & ids(0))
+            Connect.Execute("DELETE FROM PLAN_ThongKe_HocLaiCaiThien_TheoCoSo WHERE ID_ky_dang_ky = " & ids(0))
             Connect.Execute("DELETE FROM MARK_DiemThi_TC WHERE ID_diem = " & idDiem)
             Connect.Execute("DELETE FROM MARK_Diem_TC WHERE ID_diem = " & idDiem)
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9902")
