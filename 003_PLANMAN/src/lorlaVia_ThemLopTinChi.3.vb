@@ -131,6 +131,8 @@ Partial Public Class lorlaVia_ThemLopTinChi
     Private Sub luID_khoa_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles luID_khoa.EditValueChanged
         If mLoad = True And IsNumeric(luID_khoa.EditValue) Then
             mLoad = False
+            ' A major picked under the previous faculty does not narrow the new lists.
+            luID_chuyen_nganh.EditValue = Nothing
             ' The course and major lists are both rebuilt from whichever of programme, faculty and
             ' major hold a numeric value. Empty filters are left out.
             Dim sSQL As String = "SELECT DISTINCT Khoa_hoc AS ID, Khoa_hoc FROM STU_Lop WHERE 1=1"
