@@ -190,9 +190,9 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
             If mLoad = True And e.Column.FieldName = "Ten_lop_hp" Then
                 Dim ten As String = grvDanhSachLopSuKien.GetRowCellValue(e.RowHandle, "Ten_lop_hp")
                 Dim dtData_Temp As DataTable = CType(grvDanhSachLopSuKien.DataSource, DataView).ToTable
-                ' Distinct (ID_lop_tc, ID_mon) pairs, so a section spread over several rows counts
-                ' once per subject.
-                Dim GroupMon As DataTable = dtData_Temp.DefaultView.ToTable(True, "ID_lop_tc", "ID_mon")
+                ' Distinct (ID_lop_tc, ID_mon, ID_lop_lt) rows, so a section spread over several rows
+                ' counts once per subject. Practice groups are left out below.
+                Dim GroupMon As DataTable = dtData_Temp.DefaultView.ToTable(True, "ID_lop_tc", "ID_mon", "ID_lop_lt")
 
                 Dim idLopTC = CInt(grvDanhSachLopSuKien.GetFocusedDataRow()("ID_lop_tc"))
                 Dim idMonHoc = CInt(grvDanhSachLopSuKien.GetFocusedDataRow()("ID_mon"))
@@ -206,7 +206,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                 Next
 
                 'Xử lý cho lớp còn lại (Nhưng thằng lớp còn lại có thể có nhiều, vẽ thì chỉ có 1 dòng)
-                Dim arrMon = GroupMon.Select("ID_mon = " & idMonHoc)
+                Dim arrMon = GroupMon.Select("ID_mon = " & idMonHoc & " AND ISNULL(ID_lop_lt, 0) = 0")
                 ' With more than one section of this subject, the user can rename all of them, the
                 ' current one included, with a running suffix. Example: name "A" and three
                 ' sections give "A 1", "A 2", "A 3".
@@ -231,8 +231,8 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
 
             ' Runs for credit edits and for any column listed as a Loai_tiet in mdtThanhPhanMon.
             If mLoad = True And (e.Column.FieldName = "So_tin_chi" Or mdtThanhPhanMon.Select(String.Format("Loai_tiet = '{0}'", e.Column.FieldName)).Length > 0) Then
-                ' An empty (DBNull) cell fails the Double conversion, and the catch skips the
-                ' whole propagation.
+                ' An empty (DBNull) cell fails the Double conversion, and the catch reports it
+                ' and skips the whole propagation.
                 Dim tin_chi As Double = grvDanhSachLopSuKien.GetRowCellValue(e.RowHandle, "So_tin_chi")
                 Dim ly_thuyet As Double = grvDanhSachLopSuKien.GetRowCellValue(e.RowHandle, "Ly_thuyet")
                 Dim thuc_hanh As Double = grvDanhSachLopSuKien.GetRowCellValue(e.RowHandle, "Thuc_hanh")
@@ -304,7 +304,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                 TinhTongTiet(id_lop_tc)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
 
         End Try
