@@ -204,10 +204,10 @@ WHERE a.Huy_lop = 0 AND b.Ky_dang_ky = {_Ky_dang_ky}", False, CacheConnect.Cache
 
                 Try
                     ' IF NOT EXISTS keeps repeated saves from duplicating the scope row. A failure
-                    ' here is swallowed and the save continues.
+                    ' here stops the save and is reported to the user.
                     Connect.Execute("IF NOT EXISTS(SELECT * FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & ID_mon_tc & " AND ID_he = " & ID_he & " AND ID_khoa = " & ID_khoa & " AND Khoa_hoc = " & Khoa_hoc & " AND ID_nganh = " & ID_nganh & " AND ID_chuyen_nganh = " & ID_chuyen_nganh & ") BEGIN " & "    INSERT INTO PLAN_PhamViDangKy_TC(ID_mon_tc, ID_he,ID_khoa,Khoa_hoc,ID_nganh,ID_chuyen_nganh) VALUES (" & ID_mon_tc & ", " & ID_he & "," & ID_khoa & "," & Khoa_hoc & "," & ID_nganh & "," & ID_chuyen_nganh & ")" & " END")
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 Dim drLopTcDests() As DataRow = dtCopyLopTc.Select($"ID_mon = '{ID_mon}' AND So_tin_chi = '{So_tin_chi}'")
