@@ -154,9 +154,9 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                             dr("Ky_hieu_lop_tc") = drTMs(0)("Ky_hieu") & _KyCode & "00" & 1.ToString("d2")
                         Else
                             ' Uses the last two digits of the cohort, e.g. cohort 2021 gives
-                            ' Ky_hieu + _KyCode + "21" + "01". A one-digit cohort makes Substring
-                            ' throw.
-                            dr("Ky_hieu_lop_tc") = drTMs(0)("Ky_hieu") & _KyCode & (CInt(DotHoc.ToString.Substring(DotHoc.ToString.Length - 2, 2))).ToString("d2") & 1.ToString("d2")
+                            ' Ky_hieu + _KyCode + "21" + "01". A one-digit cohort is padded to
+                            ' two digits.
+                            dr("Ky_hieu_lop_tc") = drTMs(0)("Ky_hieu") & _KyCode & CInt(Microsoft.VisualBasic.Strings.Right(DotHoc.ToString, 2)).ToString("d2") & 1.ToString("d2")
                         End If
                         dr("Ten_lop_hp") = drTMs(0)("Ten_mon") & 1.ToString("d2")
                     ElseIf gMa_truong = "PELRINO" Then
@@ -344,7 +344,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                         ' number a class of this subject already uses.
                         dr("Ky_hieu_lop_tc") = grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu") & _KyCode & "00" & soLop.ToString("d2")
                     Else
-                        dr("Ky_hieu_lop_tc") = grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu") & _KyCode & (CInt(DotHoc.ToString.Substring(DotHoc.ToString.Length - 2, 2))).ToString("d2") & soLop.ToString("d2")
+                        dr("Ky_hieu_lop_tc") = grvDanhSachLopSuKien.GetFocusedDataRow("Ky_hieu") & _KyCode & CInt(Microsoft.VisualBasic.Strings.Right(DotHoc.ToString, 2)).ToString("d2") & soLop.ToString("d2")
                     End If
                     dr("Ten_lop_hp") = grvDanhSachLopSuKien.GetFocusedDataRow("Ten_mon") & soLop.ToString("d2")
                 Else
