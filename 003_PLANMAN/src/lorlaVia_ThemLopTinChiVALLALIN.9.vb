@@ -200,14 +200,14 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                         'Add pham vi dang ky
                         Try
                             ' IF NOT EXISTS keeps a re-import from adding the same scope twice.
-                            ' ID_nganh is always 0 here, and a failed insert is ignored so the row
-                            ' still gets its events.
+                            ' ID_nganh is always 0 here, and a failed insert stops the import and
+                            ' is reported.
                             Connect.Execute($"IF NOT EXISTS(SELECT * FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = {ID_mon_tc} AND ID_he = {ID_he} AND ID_khoa = {Khoa} AND Khoa_hoc = {Khoa_hoc} AND ID_nganh = {0} AND ID_chuyen_nganh = {ID_chuyen_nganh}) 
 BEGIN 
     INSERT INTO PLAN_PhamViDangKy_TC(ID_mon_tc, ID_he,ID_khoa,Khoa_hoc,ID_nganh,ID_chuyen_nganh) VALUES ({ID_mon_tc},{ID_he},{Khoa},{Khoa_hoc},{0},{ID_chuyen_nganh}) 
 END")
                         Catch ex As Exception
-
+                            Throw
                         End Try
                     Else
                         ' An existing class is reused as it is. Its week range and scope are not
