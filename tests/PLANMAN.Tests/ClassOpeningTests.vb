@@ -727,4 +727,45 @@ Public Class ClassOpeningTests
             Assert.Equal({"Tuần 1 - 7|", "Tuần 1 - 7|", "Tuần 8 - 8|Môn B", "Tuần 8 - 8|"}, rows.Select(Function(r) r("Nhip") & "|" & Convert.ToString(r("T_1")).Split(CChar(vbCr))(0)))
         End Using
     End Sub
+
+    ' Tạo lớp tín chỉ: the class split into two practice groups and Lưu pressed again on the same classes; the second
+    ' save reuses the stored groups and adds no second copy of them or of their sessions, only a session added to a group.
+    <Fact>
+    Public Sub TaoLopTinChi_SavedAgain_KeepsOneCopyOfEachPracticeGroup()
+        Dim d = Make()
+        Dim seen As New List(Of String), inputs = Typing(seen, New Queue(Of String)({"2"}), "")
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              If Not TypeOf f Is lorlaVia_ThemLopTinChi Then Return inputs(f)
+                                                              Shown.Add(f)
+                                                              Try
+                                                                  Fill(f, d, "")
+                                                                  Dim c = Function(name As String) f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f)
+                                                                  Dim g As DevExpress.XtraGrid.Views.Grid.GridView = c("grvDanhSachLopSuKien")
+                                                                  g.FocusedRowHandle = 0
+                                                                  g.FocusedColumn = g.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().First(Function(x) x.ColumnEdit Is c("btnThemLopThucHanh"))
+                                                                  g.ShowEditor()
+                                                                  GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g.ActiveEditor, {EventArgs.Empty})
+                                                                  c("btnLuu").PerformClick()
+                                                                  ' a session added to the first group, on Wednesday
+                                                                  g.FocusedRowHandle = Enumerable.Range(0, g.DataRowCount).First(Function(h) CBool(g.GetRowCellValue(h, "isThuc_hanh")))
+                                                                  Dim n1 = g.GetRowCellValue(g.FocusedRowHandle, "ID_lop_tc")
+                                                                  g.FocusedColumn = g.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn)().First(Function(x) x.ColumnEdit Is c("btnThemSk"))
+                                                                  g.ShowEditor()
+                                                                  GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g.ActiveEditor, {EventArgs.Empty})
+                                                                  g.SetRowCellValue(Enumerable.Range(0, g.DataRowCount).Last(Function(h) g.GetRowCellValue(h, "ID_lop_tc").Equals(n1)), "Thu", 3)
+                                                                  c("btnLuu").PerformClick()
+                                                              Catch ex As Exception
+                                                                  seen.Add("fault: " & ex.Message)
+                                                              End Try
+                                                              Return False
+                                                          End Function), frm = Open(d, False)
+                frm.btnTaoLopTinChi.PerformClick()
+            End Using
+            Assert.Equal(3, seen.Where(Function(x) x.EndsWith("Hoàn thành")).Count())
+            Assert.Equal({"TKB-TC 1 N1:2:0:1:2", "TKB-TC 1 N1:3:0:1:2", "TKB-TC 1 N2:2:0:1:2"}, Connect.SelectTable("SELECT l.Ten_lop_hp, s.Thu, s.Tiet, s.Tu_tuan, s.Den_tuan FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.isThuc_hanh = 1 ORDER BY l.Ten_lop_hp, s.Thu").Rows.Cast(Of DataRow)().Select(Function(x) String.Join(":", x.ItemArray)))
+        Finally
+            Drop(d)
+        End Try
+    End Sub
 End Class
