@@ -253,7 +253,9 @@ Public Class LibraryResultTests
     End Sub
 
     ' ---- 301 frmMoLopVaPhanPhong, "Tạo lớp phi chính quy" (lorlaVia_ThemLopTinChiVALLALIN), import of a timetable sheet: the
-    ' sheet's class is stored as the lecture class the import makes.
+    ' sheet's classes are stored as the lecture classes the import makes; a class without a week list runs the whole term
+    ' (weeks 1-2 from their first day), and a week list of a range and then a single week spans both (weeks 1-2 from week
+    ' 1's Monday).
     <Fact>
     Public Sub ThemLopTinChiVALLALIN_ImportedClassIsStoredAsALectureClass()
         Dim d = ClassOpeningTests.Make()
@@ -262,7 +264,8 @@ Public Class LibraryResultTests
         Using pkg As New ExcelPackage(New IO.FileInfo(file))
             pkg.Workbook.Worksheets.Add("TKB").Cells("A1").LoadFromArrays({
                 New Object() {"NgayDau", "TuanDau", "MaHP", "MalopHP", "NhomTKB", "TenLopHP", "TuanHoc", "TKB", "Ten_lops", "Khoa", "KhoaHoc", "SL", "MaGV"},
-                New Object() {"2031-09-03", 1, "LR-NHAP", "LR-NHAP", "1", "LR-NHAP 1", "", "", "", "", "", 40, ""}})
+                New Object() {"2031-09-03", 1, "LR-NHAP", "LR-NHAP", "1", "LR-NHAP 1", "", "", "", "", "", 40, ""},
+                New Object() {"2031-09-03", 1, "LR-NHAP", "LR-NHAP", "2", "LR-NHAP 2", "1-1;2", "", "", "", "", 40, ""}})
             pkg.Save()
         End Using
         Try
@@ -276,8 +279,8 @@ Public Class LibraryResultTests
                 frm.btnTaoLopTinChiPhiChinhQuy.PerformClick()
                 Assert.Contains(answer.Seen, Function(x) x.Contains("Thành công"))
             End Using
-            Dim stored = Connect.SelectTable("SELECT l.isThuc_hanh FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp = N'LR-NHAP 1'")
-            Assert.Equal({"False"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r(0))))
+            Dim stored = Connect.SelectTable("SELECT l.Ten_lop_hp, l.isThuc_hanh, l.Tu_tuan, l.Den_tuan, l.Tu_ngay, l.Den_ngay FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp LIKE N'LR-NHAP %' ORDER BY l.Ten_lop_hp")
+            Assert.Equal({"LR-NHAP 1:False:1:2:2031-09-03:2031-09-10", "LR-NHAP 2:False:1:2:2031-09-01:2031-09-14"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r(0), r(1), r(2), r(3), If(IsDBNull(r(4)), "", CDate(r(4)).ToString("yyyy-MM-dd")), If(IsDBNull(r(5)), "", CDate(r(5)).ToString("yyyy-MM-dd")))))
         Finally
             ClassOpeningTests.Drop(d)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
