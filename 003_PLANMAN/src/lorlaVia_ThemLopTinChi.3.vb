@@ -69,18 +69,24 @@ Partial Public Class lorlaVia_ThemLopTinChi
             ' the copy.
             Dim dtLop As DataTable = dtSuKien.DefaultView.ToTable(True, "ID_lop_tc")
             ' Distinct (section, subject) pairs let rowMon count how many sections the focused
-            ' subject already has. With 2 such sections, the copy is named "<Ky_hieu> 3".
+            ' subject already has. With 2 such sections, the copy is named "<Ky_hieu> 3", or the
+            ' next number that no section of the subject uses yet.
             Dim dtMonCungKyHieu As DataTable = dtSuKien.DefaultView.ToTable(True, "ID_lop_tc", "ID_mon")
             Dim ID_lop_tc As Integer = grvDanhSachLopSuKien.GetFocusedDataRow()("ID_lop_tc")
             Dim ltLop() As DataRow = dtSuKien.Select("ID_lop_tc = " & ID_lop_tc)
             Dim rowMon() As DataRow = dtMonCungKyHieu.Select("ID_mon = " & grvDanhSachLopSuKien.GetFocusedDataRow()("ID_mon"))
+            Dim soLop As Integer = rowMon.Length + 1
+            Dim drsMon = dtSuKien.Select("ID_mon = " & grvDanhSachLopSuKien.GetFocusedDataRow()("ID_mon"))
+            Do While drsMon.Any(Function(r) r("Ten_lop_hp").ToString = grvDanhSachLopSuKien.GetFocusedDataRow()("Ky_hieu") & " " & soLop)
+                soLop += 1
+            Loop
             For i = 0 To ltLop.Length - 1
                 Dim drLop As DataRow = dtSuKien.NewRow
                 ' Only the section ID and name change, so the copied sessions keep their session
                 ' IDs and schedule.
                 drLop.ItemArray = ltLop(i).ItemArray
                 drLop("ID_lop_tc") = getMaxFilter(dtLop, "ID_lop_tc") + 1
-                drLop("Ten_lop_hp") = grvDanhSachLopSuKien.GetFocusedDataRow()("Ky_hieu") & " " & rowMon.Length + 1
+                drLop("Ten_lop_hp") = grvDanhSachLopSuKien.GetFocusedDataRow()("Ky_hieu") & " " & soLop
                 dtSuKien.Rows.Add(drLop)
             Next
             dtSuKien.DefaultView.Sort = "ID_lop_tc,ID"
