@@ -768,4 +768,55 @@ Public Class ClassOpeningTests
             Drop(d)
         End Try
     End Sub
+    ' Tạo lớp tín chỉ: two subjects loaded, then the first unticked and a third ticked and loaded again; each subject's
+    ' class is saved with its own session only.
+    <Fact>
+    Public Sub TaoLopTinChi_ReloadedSubjects_SaveEachClassWithItsOwnSession()
+        Dim d = Make()
+        Dim mons = {"TKA", "TKC"}.Select(Function(k) CInt(Connect.ExecuteScalar("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'" & k & "-TC', N'Môn tín chỉ " & k & "') SELECT @@IDENTITY"))).ToArray()
+        For Each m In mons
+            Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, So_hoc_trinh, Ly_thuyet, Thuc_hanh, Bai_tap, Bai_tap_lon, Thuc_tap, Tu_hoc, Thao_luan, Thi_nghiem, Tich_hop, Kiem_tra, Ky_thu) VALUES (" & d(2)(0) & ", " & m & ", 2, 30, 0, 0, 0, 0, 0, 0, 0, 0, 0, 1)")
+        Next
+        Dim seen As New List(Of String)
+        Try
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              If Not TypeOf f Is lorlaVia_ThemLopTinChi Then Return Yes(seen, f)
+                                                              Shown.Add(f)
+                                                              Try
+                                                                  Dim c = Function(name As String) f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f)
+                                                                  c("luID_he").EditValue = d(0)(3)
+                                                                  Dim m As DevExpress.XtraGrid.Views.Grid.GridView = c("grvMonHoc")
+                                                                  Dim row = Function(id As Integer) Enumerable.Range(0, m.DataRowCount).Single(Function(i) CInt(m.GetRowCellValue(i, "ID_mon")) = id)
+                                                                  For Each ticks In {({mons(0), d(1)(1)}, New Integer() {}), ({mons(1)}, {mons(0)})}
+                                                                      c("luMonHoc").ShowPopup()
+                                                                      For Each id In ticks.Item2 : m.UnselectRow(row(id)) : Next
+                                                                      For Each id In ticks.Item1 : m.SelectRow(row(id)) : Next
+                                                                      c("luMonHoc").ClosePopup()
+                                                                      c("btnTai").PerformClick()
+                                                                  Next
+                                                                  Dim g As DevExpress.XtraGrid.Views.Grid.GridView = c("grvDanhSachLopSuKien"), w As DevExpress.XtraGrid.Views.Grid.GridView = c("grvKeHoachTuan")
+                                                                  For h = 0 To g.DataRowCount - 1
+                                                                      For Each col In {"Tu_tuan", "Den_tuan"}
+                                                                          Dim wk = w.GetDataRow(If(col = "Tu_tuan", 0, 1))
+                                                                          g.SetRowCellValue(h, col, wk("Tuan_thu"))
+                                                                          g.SetRowCellValue(h, col.Replace("tuan", "ngay"), wk(col.Replace("tuan", "ngay")))
+                                                                      Next
+                                                                      g.SetRowCellValue(h, "Thu", 2)
+                                                                      g.SetRowCellValue(h, "Tiet", 0)
+                                                                  Next
+                                                                  c("btnLuu").PerformClick()
+                                                              Catch ex As Exception
+                                                                  seen.Add("fault: " & ex.Message)
+                                                              End Try
+                                                              Return False
+                                                          End Function), frm = Open(d, False)
+                frm.btnTaoLopTinChi.PerformClick()
+            End Using
+            Assert.Equal({"Thông báo: OK Hoàn thành"}, seen.Select(Function(x) x.Trim()))
+            Assert.Equal({"TKB-TC 1:2:0", "TKC-TC 1:2:0"}, Connect.SelectTable("SELECT l.Ten_lop_hp, s.Thu, s.Tiet FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_SukiensTinChi_TC s ON s.ID_lop_tc = l.ID_lop_tc WHERE m.Ky_dang_ky = " & d(1)(0) & " AND l.Ten_lop_hp LIKE N'%-TC 1' ORDER BY l.Ten_lop_hp").Rows.Cast(Of DataRow)().Select(Function(x) String.Join(":", x.ItemArray)))
+        Finally
+            Drop(d)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon IN (" & String.Join(", ", mons) & ")")
+        End Try
+    End Sub
 End Class
