@@ -206,4 +206,17 @@ Public Class BusyTimeTests
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
     End Sub
+
+    ' The class-count dialog of "Thêm lớp tín chỉ" (lorlaVia_ThemLopTinChi_KeHoach): a count typed in letters is refused with
+    ' the dialog's own message and no count is taken.
+    <Fact>
+    Public Sub ThemLopTinChiKeHoach_RefusesACountInLetters()
+        Using frm As New lorlaVia_ThemLopTinChi_KeHoach(), answer As New ModalForms(Nothing, "OK")
+            frm.Show()
+            frm.txtSo_lop.Text = "hai"
+            frm.cmdmoThemLop.PerformClick()
+            Assert.Contains("Mời bạn nhập số lớp cần mở !", Assert.Single(answer.Seen))
+            Assert.Null(frm.Tag)
+        End Using
+    End Sub
 End Class
