@@ -325,6 +325,7 @@ Partial Public Class lorlaVia_ThemLopTinChiVALLALIN
                         ' coordinates before hit-testing.
                         Dim pointUser As Point = grDest.PointToClient(pointM)
                         Dim view As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo = Me.grvDanhSachLopSuKien.CalcHitInfo(pointUser)
+                        If view.Column Is Nothing Then Exit Sub
                         ' The payload kind is decided by the source row's columns: ID_cb means a
                         ' teacher, ID_phong a room, Tuan_thu a week. A row with several of these
                         ' columns runs each matching branch.
