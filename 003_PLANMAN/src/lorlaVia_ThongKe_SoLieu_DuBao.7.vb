@@ -208,14 +208,13 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             Dim rag6 As CellRange = fg.GetCellRange(1, index, 3, index)
             rag6.Data = "Tổng số"
             rag6.StyleDisplay.WordWrap = True
-            ' So_lop_tc gets a position and caption only when a registration period is chosen.
-            ' Otherwise it is hidden and index does not advance.
+            ' So_lop_tc shows with a caption only when a registration period is chosen, else it is
+            ' hidden. It sits near the end of the source, so it takes no index position.
             If cmbDot_dang_ky.Text <> "" Then
-                index += 1
                 fg.Cols("So_lop_tc").Width = 30
                 fg.Cols("So_lop_tc").TextAlign = TextAlignEnum.CenterCenter
-                fg.Cols(index).AllowMerging = True
-                Dim rag20 As CellRange = fg.GetCellRange(1, index, 3, index)
+                fg.Cols("So_lop_tc").AllowMerging = True
+                Dim rag20 As CellRange = fg.GetCellRange(1, fg.Cols("So_lop_tc").Index, 3, fg.Cols("So_lop_tc").Index)
                 rag20.Data = "Số lớp TC"
                 rag20.StyleDisplay.WordWrap = True
             Else
