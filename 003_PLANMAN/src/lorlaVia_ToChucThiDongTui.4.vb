@@ -248,6 +248,7 @@ OutFor:
                                     "ORDER BY Tui_so, b.So_bao_danh")
             ' This layout groups by bag rather than by room, and the room selection is not
             ' applied.
+            dt.DefaultView.RowFilter = "Tui_so > 0"
             Dim dtty = dt.DefaultView.ToTable(True, "Tui_so")
             If dtty.Rows.Count > 0 Then
                 Dim report_Act As New XtraReport
@@ -342,6 +343,7 @@ LEFT JOIN dbo.dmCaHoc m ON m.Ca = l.Ca
 JOIN STU_HoSoSinhVien n ON n.ID_sv = b.ID_sv 
 LEFT JOIN TCT_KyHieuGioThi kht ON c.Tu_tiet = kht.Tu_tiet AND c.So_tiet = kht.So_tiet
 WHERE a.ID_thi = " & ID_thi & "ORDER BY Tui_so, b.So_bao_danh")
+            dt.DefaultView.RowFilter = "Tui_so > 0"
             Dim dtty = dt.DefaultView.ToTable(True, "Tui_so")
             If dtty.Rows.Count > 0 Then
                 Dim report_Act As New XtraReport
