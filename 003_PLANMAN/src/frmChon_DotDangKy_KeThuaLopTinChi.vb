@@ -229,11 +229,10 @@ Public Class frmChon_DotDangKy_KeThuaLopTinChi
                 objLop.So_tiet_tuan = 0
                 objLop.Ten_lop_hp = drMonPLHP(0)("Ky_hieu").ToString & "_"
                 Dim n_lop_hp As Integer = 0
-                ' This counts every class name in the round that contains "<Ky_hieu>_", whichever
-                ' subject it belongs to. For example, with two such names the new class is named
-                ' "<Ky_hieu>_ 3".
+                ' This counts every class name in the round that starts with "<Ky_hieu>_". For
+                ' example, with two such names the new class is named "<Ky_hieu>_ 3".
                 For i As Integer = 0 To dtLopHocPhan.Rows.Count - 1
-                    If dtLopHocPhan.Rows(i)("Ten_lop_hp").ToString.Contains(objLop.Ten_lop_hp) Then
+                    If dtLopHocPhan.Rows(i)("Ten_lop_hp").ToString.StartsWith(objLop.Ten_lop_hp, StringComparison.Ordinal) Then
                         n_lop_hp = n_lop_hp + 1
                     End If
                 Next
