@@ -124,12 +124,11 @@ Partial Public Class frmKeHoachMonChiTiet_DonGian
                             objLop_TC.Ca_hoc = -1
                             objLop_TC.So_tiet_tuan = 0
                             objLop_TC.Ten_lop_hp = vw(i)("Ky_hieu").ToString + "_"
-                            ' Counts every section name in the period containing "Ky_hieu_",
-                            ' across all subjects. With "CS1_ 1" and "CS1_ 2" present, the new
-                            ' name is "CS1_ 3".
+                            ' Counts every section name in the period starting with "Ky_hieu_".
+                            ' With "CS1_ 1" and "CS1_ 2" present, the new name is "CS1_ 3".
                             Dim dem As Integer = 0
                             For ii = 0 To dtLop_TC.Rows.Count - 1
-                                If dtLop_TC.Rows(ii)("Ten_lop_hp").ToString.Contains(objLop_TC.Ten_lop_hp) Then
+                                If dtLop_TC.Rows(ii)("Ten_lop_hp").ToString.StartsWith(objLop_TC.Ten_lop_hp, StringComparison.Ordinal) Then
                                     dem += 1
                                 End If
 
