@@ -398,9 +398,9 @@ ORDER BY h.Nam_hoc, h.Hoc_ky, h.Dot", mID_sv.Replace("'", "''"), str)
                     lstr = zzz
                 End If
             Next
-            If Not list.Contains(max) Then
-                list.Add(max)
-            End If
+            ' max is always added as the end boundary; if it is also a start, the duplicate gives
+            ' a one-week last phase.
+            list.Add(max)
             list = list.OrderBy(Function(x) x).ToList
             'Tạo danh sách giai đoạn
             Dim lstGiaiDoan As New List(Of GiaiDoan)
@@ -411,8 +411,7 @@ ORDER BY h.Nam_hoc, h.Hoc_ky, h.Dot", mID_sv.Replace("'", "''"), str)
                 lstGiaiDoan.Add(New GiaiDoan(list(0), list(0), "Tuần " & list(0) & " - " & list(0)))
             End If
             ' Every phase except the last ends the week before the next boundary. The last phase
-            ' runs through the final boundary inclusive, so a set change in the last week is
-            ' merged into the phase before it.
+            ' runs through the final boundary inclusive.
             For iGiaiDoan = 0 To list.Count - 2
                 If iGiaiDoan = list.Count - 2 Then
                     lstGiaiDoan.Add(New GiaiDoan(list(iGiaiDoan), list(iGiaiDoan + 1), "Tuần " & list(iGiaiDoan) & " - " & list(iGiaiDoan + 1)))
