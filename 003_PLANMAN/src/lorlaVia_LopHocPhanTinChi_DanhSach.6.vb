@@ -254,8 +254,8 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                     mCommand = "SELECT CASE WHEN Thu>=0 THEN Thu+2 ELSE '-1' END AS Thu, " & _
                         "CASE WHEN Tiet>=0 THEN Tiet+1 ELSE '-1' END AS Tu_tiet, " & _
                         "CASE WHEN Tiet>=0 THEN Tiet+So_tiet ELSE '-1' END AS Den_tiet, " & _
-                        "CASE WHEN YEAR(Tu_ngay)>1990 THEN Tu_ngay ELSE '' END AS Tu_ngay, " & _
-                        "CASE WHEN YEAR(Den_ngay)>1990 THEN Den_ngay ELSE '' END AS Den_ngay," & _
+                        "CASE WHEN YEAR(Tu_ngay)>1990 THEN Tu_ngay ELSE NULL END AS Tu_ngay, " & _
+                        "CASE WHEN YEAR(Den_ngay)>1990 THEN Den_ngay ELSE NULL END AS Den_ngay," & _
                         "Ho_ten,So_phong" & _
                         " FROM PLAN_SukiensTinChi_TC a LEFT JOIN PLAN_GiaoVien b ON a.ID_cb=b.ID_cb" & _
                         " LEFT JOIN dmPhongHoc c ON a.ID_phong=c.ID_phong" & _
@@ -265,7 +265,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                         Dim newrow As DataRow = tb.NewRow
                         newrow("Hoc_ky") = Hoc_ky
                         newrow("Nam_hoc") = Nam_hoc
-                        newrow("TuDen_Ngay") = CDate(tbSuKien.Rows(k)("Tu_Ngay")).Date & "-" & CDate(tbSuKien.Rows(k)("Den_Ngay")).Date
+                        newrow("TuDen_Ngay") = If(IsDBNull(tbSuKien.Rows(k)("Tu_Ngay")), "", CStr(CDate(tbSuKien.Rows(k)("Tu_Ngay")).Date)) & "-" & If(IsDBNull(tbSuKien.Rows(k)("Den_Ngay")), "", CStr(CDate(tbSuKien.Rows(k)("Den_Ngay")).Date))
                         newrow("Bo_mon") = tbMon.Rows(i)("Bo_mon")
                         newrow("Ten_mon") = tbMon.Rows(i)("Ten_mon")
                         newrow("Ten_lop_tc") = tbLop.Rows(j)("Ten_lop_tc")
