@@ -247,7 +247,7 @@ Public Class frmGiaoVienList
                      " INNER JOIN PLAN_GiaoVien b On b.ID_cb=a.ID_cb " & vbCrLf &
                      " INNER JOIN dmMonHoc c ON c.ID_mon=a.ID_mon" & vbCrLf &
                      " LEFT JOIN dmBoMon d ON c.ID_bm = d.ID_bm" & vbCrLf &
-                     " WHERE (a.ID_cb = '" & Replace(ID_cb, "'", "''") & "' ) "
+                     " WHERE (a.ID_cb = '" & Replace(ID_cb, "'", "''") & "' ) AND a.isDelete = 0 "
             Dim dtb As DataTable = Connect.SelectTable(strSQL, False, CacheConnect.CacheExpiryTime.FiveMinutes)
 
             ' With no subjects, a single placeholder row is shown. It carries ID_mon 0 and "None"
