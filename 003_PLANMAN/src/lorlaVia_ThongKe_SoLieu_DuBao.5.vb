@@ -118,7 +118,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
                             mTenLopSH += "," & dtLopSinhHoat.Rows(ij)("Ten_lop").ToString
                         End If
                     Next
-                    sql = "SELECT * FROM PLAN_GiaoVienMonDay WHERE ID_mon=" & mdtThongKe.Rows(i)("ID_mon")
+                    sql = "SELECT * FROM PLAN_GiaoVienMonDay WHERE isDelete = 0 AND ID_mon=" & mdtThongKe.Rows(i)("ID_mon")
                     Dim dtGiangVien As DataTable = Connect.SelectTable(sql, False, CacheConnect.CacheExpiryTime.VeryLong)
                     mdtThongKe.Rows(i)("Ten_lop_sinh_hoat") = mTenLopSH
                     ' These values come from this course's own queries, so every row needs its own
