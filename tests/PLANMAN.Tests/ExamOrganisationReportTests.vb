@@ -242,22 +242,26 @@ Public Class ExamOrganisationReportTests
         End Try
     End Sub
 
-    ' BRILERIX's grading sheet by bag leaves out a candidate who has no bag yet and prints the bagged ones.
-    <Fact>
-    Public Sub ToChucThiDongTui_BRILERIX_GradingSheetByBag_LeavesOutACandidateWithoutABag()
+    ' BRILERIX's grading sheet by bag and the SBD/code comparison sheet of BRILERIX and of BELTAREX leave out a candidate
+    ' who has no bag yet and print the bagged ones.
+    <Theory>
+    <InlineData("BRILERIX", "print_BangChamThiTheoSoPhach")>
+    <InlineData("BRILERIX", "print_BangDoiChieuSBD_Phach")>
+    <InlineData("BELTAREX", "print_BangDoiChieuSBD_Phach")>
+    Public Sub ToChucThiDongTui_BagSheets_LeaveOutACandidateWithoutABag(school As String, item As String)
         Dim ids = NewNumberedExam()
         Dim saved = mdlCommon.gMa_truong
         Try
             Connect.Execute("UPDATE MARK_TochucThiChiTiet_TC SET Tui_so = NULL WHERE ID_sv = N'TCT3'")
             Assert.True(Program.SignIn("admin"))
-            mdlCommon.gMa_truong = "BRILERIX"
+            mdlCommon.gMa_truong = school
             Using frm As New lorlaVia_ToChucThiDongTui()
                 frm.Show()
                 frm.luHocKy.EditValue = 1
                 frm.luNamHoc.EditValue = Year
                 frm.grvDanhSach.SelectRow(0)
                 frm.grvDanhSachPhong.SelectRow(0)
-                Dim texts = Preview(frm, "print_BangChamThiTheoSoPhach")
+                Dim texts = Preview(frm, item)
                 Assert.Contains("PH1", texts)
                 Assert.DoesNotContain("PH3", texts)
             End Using

@@ -475,6 +475,8 @@ Public Class StatisticsTests
                 frm.Show()
                 pick(frm.cmbID_he, frm.cmbNam_hoc, frm.cmbHoc_ky, frm.cmbDot_dang_ky, frm.cmbTu_khoa, frm.cmbDen_khoa)
                 frm.cmdThongKe.PerformClick()
+                ' with a period chosen, each caption after "Tổng số" stays over its own column
+                Assert.Equal({"Số học vượt", "Số lớp sinh hoạt", "Số giảng viên"}, {frm.fg(3, "So_sv_hoc_vuot"), frm.fg(3, "So_lop_sinh_hoat"), frm.fg(3, "So_giang_vien")})
                 frm.cmdChotSoLieu.PerformClick()
                 ' both students are due and unregistered; classes to open = the one administrative class (the screen's default)
                 Dim row = Connect.SelectTable("SELECT Khoa_hoc, So_tin_chi, so_sv_ctdt, so_sv_chua_dk, So_lop_dukien_mo FROM PLAN_ThongKeSoLieuDuBao_Duỵet WHERE Ky_dang_ky = " & ids(0)).Rows.Cast(Of DataRow)().Single()
