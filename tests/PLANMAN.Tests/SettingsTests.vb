@@ -92,7 +92,9 @@ Public Class SettingsTests
                                          Dim d = TryCast(f, lorlaVia_ThietLapThamSo_DangKyTinChi)
                                          If d Is Nothing Then Return
                                          shown += 1
-                                         If shown > 1 Then d.cmdClose.PerformClick() : Return
+                                         ' shown again after the save: left through its close box
+                                         If shown = 2 Then Return
+                                         If shown > 2 Then d.cmdClose.PerformClick() : Return
                                          d.cmbKy_dang_ky.SelectedValue = ky
                                          d.cmbID_he.SelectedValue = idHe
                                          d.cmbID_khoa.SelectedValue = 0
@@ -103,6 +105,8 @@ Public Class SettingsTests
                                          d.cmdSave.PerformClick()
                                      End Sub)
                     frm.cmdAdd.PerformClick()
+                    Assert.Equal(2, shown)
+                    Assert.DoesNotContain(m.Seen, Function(s) s.StartsWith("Lưu ý"))
                 End Using
                 Dim rules = Connect.SelectTable("SELECT Khoa_hoc, So_hoc_trinh_max_bt FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & idHe & " AND Ky_dang_ky = " & ky & " ORDER BY Khoa_hoc")
                 Assert.Equal({"46:25", "47:25"}, rules.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1)))
@@ -199,48 +203,6 @@ Public Class SettingsTests
                 Connect.Execute("DELETE FROM " & tables(i) & " WHERE ID = " & ids(i))
             Next
             Connect.Execute("DELETE FROM PLAN_TinhChatDangKy WHERE ID = " & idDk)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub ThietLapThamSo_DangKyTinChi_DanhSach_ClosingTheDialogShownAgainAfterASave_AddsNothingMore()
-        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ quy định đóng')")
-        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa quy định đóng')")
-        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'2094-2095', 1)")
-        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, Khoa_hoc, Ra_truong) VALUES (N'ST-D46', " & idHe & ", " & idKhoa & ", 0, 46, 0)")
-        Try
-            Assert.True(Program.SignIn("admin"))
-            Using frm As New lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach()
-                frm.Show()
-                Dim shown As Integer = 0
-                Using m As New Modal(Sub(f)
-                                         Dim d = TryCast(f, lorlaVia_ThietLapThamSo_DangKyTinChi)
-                                         If d Is Nothing Then Return
-                                         shown += 1
-                                         ' shown again after the save: left through its close box
-                                         If shown = 2 Then Return
-                                         If shown > 2 Then d.cmdClose.PerformClick() : Return
-                                         d.cmbKy_dang_ky.SelectedValue = ky
-                                         d.cmbID_he.SelectedValue = idHe
-                                         d.cmbID_khoa.SelectedValue = 0
-                                         d.txtSo_tc_min_bt.Text = "10" : d.txtSo_tc_max_bt.Text = "25"
-                                         d.txtSo_tc_min_yeu.Text = "8" : d.txtSo_tc_max_yeu.Text = "14"
-                                         d.dtpTu_ngay1.Value = New Date(2094, 8, 1) : d.dtpTu_ngay1.Checked = True
-                                         d.dtpDen_ngay1.Value = New Date(2094, 8, 15) : d.dtpDen_ngay1.Checked = True
-                                         d.cmdSave.PerformClick()
-                                     End Sub)
-                    frm.cmdAdd.PerformClick()
-                    Assert.Equal(2, shown)
-                    Assert.DoesNotContain(m.Seen, Function(s) s.StartsWith("Lưu ý"))
-                End Using
-                Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & idHe)))
-            End Using
-        Finally
-            Connect.Execute("DELETE FROM PLAN_QuyDinhSoTinChi_TC WHERE ID_he = " & idHe)
-            Connect.Execute("DELETE FROM STU_Lop WHERE ID_he = " & idHe)
-            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
-            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
-            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
         End Try
     End Sub
 
