@@ -460,17 +460,17 @@ Public Class ExamOrganisationTests
         End Try
     End Sub
 
-    ' The room's candidates are imported from a workbook (a known student is added with its number and note,
-    ' an unknown one is skipped), and the scan gives candidates left in a room without a record a new room.
+    ' The room's candidates are imported from a workbook (a known student is added with its number, note and the
+    ' school year of its marks, start-dash-end as stored; an unknown one is skipped), and the scan gives candidates left in a room without a record a new room.
     <Fact>
     Public Sub ToChucThiDanhSach_ImportsCandidatesIntoTheRoom_AndScansLostRoomsIntoNewOnes()
         Dim ids = NewExam()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tct_import.xlsx")
         Using pkg As New OfficeOpenXml.ExcelPackage()
             Dim ws = pkg.Workbook.Worksheets.Add("SV")
-            Dim cells = {"Ma_sv", "So_bao_danh", "Ghi_chu_thi", "TCT4", "004", "Miễn", "TCT9", "009", ""}
+            Dim cells = {"Ma_sv", "So_bao_danh", "Ghi_chu_thi", "Nam_hoc_diem", "TCT4", "004", "Miễn", NamHoc, "TCT9", "009", "", ""}
             For i = 0 To cells.Length - 1
-                ws.Cells(i \ 3 + 1, i Mod 3 + 1).Value = cells(i)
+                ws.Cells(i \ 4 + 1, i Mod 4 + 1).Value = cells(i)
             Next
             pkg.SaveAs(New IO.FileInfo(file))
         End Using
@@ -492,8 +492,8 @@ Public Class ExamOrganisationTests
                                                       If press IsNot Nothing Then press.PerformClick()
                                                   End Sub)
                 frm.btnImportExcel.PerformClick()
-                Dim added = Connect.SelectTable("SELECT So_bao_danh, Ghi_chu_thi, ID_phong_thi FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " AND ID_sv = N'TCT4'")
-                Assert.Equal({"004", "Miễn", CStr(ids(2))}, added.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CStr(v)))
+                Dim added = Connect.SelectTable("SELECT So_bao_danh, Ghi_chu_thi, ID_phong_thi, Nam_hoc_diem FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " AND ID_sv = N'TCT4'")
+                Assert.Equal({"004", "Miễn", CStr(ids(2)), NamHoc}, added.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) CStr(v)))
                 Assert.Equal(4, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1))))
                 ' the room record is lost: the scan makes room P01 for its candidates
                 Connect.Execute("DELETE FROM MARK_ToChucThiPhong_TC WHERE ID_phong_thi = " & ids(2))
@@ -539,48 +539,6 @@ Public Class ExamOrganisationTests
             Assert.Equal({"5:2:B1", "6:1:B3"}, bags.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)))
         Finally
             mdlCommon.gMa_truong = school
-            DeleteExam(ids)
-        End Try
-    End Sub
-
-    ' A workbook whose Nam_hoc_diem column holds the school year of the marks (start-dash-end, as stored) is
-    ' imported: the candidate is added with that year.
-    <Fact>
-    Public Sub ToChucThiDanhSach_ImportsACandidateWithTheSchoolYearOfItsMarks()
-        Dim ids = NewExam()
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "tct_import_nam.xlsx")
-        Using pkg As New OfficeOpenXml.ExcelPackage()
-            Dim ws = pkg.Workbook.Worksheets.Add("SV")
-            Dim cells = {"Ma_sv", "So_bao_danh", "Ghi_chu_thi", "Nam_hoc_diem", "TCT4", "004", "", NamHoc}
-            For i = 0 To cells.Length - 1
-                ws.Cells(i \ 4 + 1, i Mod 4 + 1).Value = cells(i)
-            Next
-            pkg.SaveAs(New IO.FileInfo(file))
-        End Using
-        Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'TCT4', N'TCT4', N'Phan Văn Dũng')")
-        Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (N'TCT4', " & ids(3) & ")")
-        Try
-            Using frm = OpenExam(), m As New Modal(Sub(f)
-                                                      Dim d = TryCast(f, frmImport)
-                                                      If d IsNot Nothing Then
-                                                          d.btnImport.PerformClick()
-                                                          d.cmbChonFile.SelectedIndex = 0
-                                                          d.btnDong_bo.PerformClick()
-                                                          Return
-                                                      End If
-                                                      Dim all = f.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
-                                                      Dim open = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
-                                                      If open IsNot Nothing Then all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                                      Dim press = If(open, all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes"))
-                                                      If press IsNot Nothing Then press.PerformClick()
-                                                  End Sub)
-                frm.btnImportExcel.PerformClick()
-            End Using
-            Assert.Equal(NamHoc, Connect.ExecuteScalar("SELECT Nam_hoc_diem FROM MARK_TochucThiChiTiet_TC WHERE ID_thi = " & ids(1) & " AND ID_sv = N'TCT4'"))
-        Finally
-            IO.File.Delete(file)
-            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'TCT4'")
-            Connect.Execute("DELETE FROM STU_HoSoSinhVien WHERE ID_sv = N'TCT4'")
             DeleteExam(ids)
         End Try
     End Sub
