@@ -282,6 +282,8 @@ Public Class ExamOrganisationTests
     Public Sub ToChucThiDanhSach_EditsTheExam_AddsARoomWithItsInvigilator_AndRenamesIt()
         Dim ids = NewExam()
         Try
+            ' the edit keeps the number of rooms the exam has stored
+            Connect.Execute("UPDATE MARK_TochucThi_TC SET So_phong_thi = 3 WHERE ID_thi = " & ids(1))
             Using frm = OpenExam()
                 Using m As New Modal(Sub(f)
                                          Dim d = TryCast(f, lorlaVia_ToChucThiAddEdit)
@@ -291,7 +293,7 @@ Public Class ExamOrganisationTests
                                      End Sub)
                     frm.btnSuaToChucThi.PerformClick()
                 End Using
-                Assert.Equal("Thi tập trung", Connect.ExecuteScalar("SELECT Ghi_chu FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1)))
+                Assert.Equal({"Thi tập trung", "3"}, Connect.SelectTable("SELECT Ghi_chu, So_phong_thi FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1)).Rows(0).ItemArray.Select(Function(v) CStr(v)))
                 frm.grvDanhSach.SelectRow(0)
                 frm.grvDanhSachPhong.SelectRow(0)
                 Dim names As New Queue(Of String)({"P 2", "P 2B"})
@@ -539,28 +541,6 @@ Public Class ExamOrganisationTests
             Assert.Equal({"5:2:B1", "6:1:B3"}, bags.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1) & ":" & r(2)))
         Finally
             mdlCommon.gMa_truong = school
-            DeleteExam(ids)
-        End Try
-    End Sub
-
-    ' Editing an exam keeps the number of rooms it has stored.
-    <Fact>
-    Public Sub ToChucThiDanhSach_EditingAnExam_KeepsItsNumberOfRooms()
-        Dim ids = NewExam()
-        Try
-            Connect.Execute("UPDATE MARK_TochucThi_TC SET So_phong_thi = 3 WHERE ID_thi = " & ids(1))
-            Using frm = OpenExam()
-                Using m As New Modal(Sub(f)
-                                         Dim d = TryCast(f, lorlaVia_ToChucThiAddEdit)
-                                         If d Is Nothing Then Return
-                                         d.txtGhiChu.Text = "Thi tập trung"
-                                         d.btnLuu.PerformClick()
-                                     End Sub)
-                    frm.btnSuaToChucThi.PerformClick()
-                End Using
-            End Using
-            Assert.Equal(3, CInt(Connect.ExecuteScalar("SELECT So_phong_thi FROM MARK_TochucThi_TC WHERE ID_thi = " & ids(1))))
-        Finally
             DeleteExam(ids)
         End Try
     End Sub
