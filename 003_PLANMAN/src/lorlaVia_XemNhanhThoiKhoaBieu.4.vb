@@ -136,7 +136,8 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
         End Try
     End Sub
 
-    Private Function SuKienBiKhoa(dr As DataRow) As Boolean
+    ' A ticked row is checked without a message (baoLoi False), so a lock only skips it.
+    Private Function SuKienBiKhoa(dr As DataRow, Optional baoLoi As Boolean = True) As Boolean
         If IsNothing(dr) OrElse CheckDangKyMoKhoa(_Ky_dang_ky) Then Return False
         Dim sThongBao As String = ""
         If Not String.IsNullOrEmpty(dr("Lock_dot").ToString) AndAlso CBool(dr("Lock_dot").ToString) Then
@@ -149,7 +150,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             sThongBao = "Sự kiện này đã checkin trên cổng, bạn không thể chỉnh sửa nó nữa./."
         End If
         If sThongBao = "" Then Return False
-        MessageBox.Show(sThongBao, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If baoLoi Then MessageBox.Show(sThongBao, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Return True
     End Function
     ''' <summary>

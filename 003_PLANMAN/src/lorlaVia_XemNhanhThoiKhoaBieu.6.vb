@@ -91,7 +91,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                             ' The change is saved for the row under the cursor and for every row
                             ' ticked in Chon that may be edited, one save per row.
                             For i As Integer = 0 To dtSk.Count - 1
-                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso CoTheSuaSk(dtSk.Item(i)) Then
+                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso Not SuKienBiKhoa(dtSk.Item(i).Row, False) Then
                                     dtSk.Item(i)("ID_cb") = id_gv
                                     UpdateSk(dtSk.Item(i))
                                 End If
@@ -115,7 +115,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                             grvDanhSachLopSuKien.SetRowCellValue(index, columnName, ma_phong)
 
                             For i As Integer = 0 To dtSk.Count - 1
-                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso CoTheSuaSk(dtSk.Item(i)) Then
+                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso Not SuKienBiKhoa(dtSk.Item(i).Row, False) Then
                                     dtSk.Item(i)("ID_phong") = id_phong
                                     UpdateSk(dtSk.Item(i))
                                 End If
@@ -142,7 +142,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                             grvDanhSachLopSuKien.SetRowCellValue(index, "Tu_nam", drDragValue("Nam"))
                             grvDanhSachLopSuKien.SetRowCellValue(index, "Tu_ngay", drDragValue("Tu_ngay"))
                             For i As Integer = 0 To dtSk.Count - 1
-                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso CoTheSuaSk(dtSk.Item(i)) Then
+                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso Not SuKienBiKhoa(dtSk.Item(i).Row, False) Then
                                     dtSk.Item(i)("Tu_tuan") = tuan_thu
                                     dtSk.Item(i)("Tu_nam") = drDragValue("Nam")
                                     dtSk.Item(i)("Tu_ngay") = drDragValue("Tu_ngay")
@@ -155,7 +155,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
                             grvDanhSachLopSuKien.SetRowCellValue(index, "Den_ngay", drDragValue("Den_ngay"))
 
                             For i As Integer = 0 To dtSk.Count - 1
-                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso CoTheSuaSk(dtSk.Item(i)) Then
+                                If (dtSk.Item(i)("Chon") Or dtSk.Item(i)("ID") = id_dragsk) AndAlso Not SuKienBiKhoa(dtSk.Item(i).Row, False) Then
                                     dtSk.Item(i)("Den_tuan") = tuan_thu
                                     dtSk.Item(i)("Den_nam") = drDragValue("Nam")
                                     dtSk.Item(i)("Den_ngay") = drDragValue("Den_ngay")
@@ -183,14 +183,6 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
         End If
 
     End Sub
-
-    Private Function CoTheSuaSk(drSk As DataRowView) As Boolean
-        If mdlCommon.CheckDangKyMoKhoa(_Ky_dang_ky) Then Return True
-        For Each col As String In New String() {"Lock_dot", "Lock_lop_tc", "Lock_sk"}
-            If Not String.IsNullOrEmpty(drSk(col).ToString()) AndAlso CBool(drSk(col).ToString()) Then Return False
-        Next
-        Return mdlCommon.CheckNhatKyTheoDoiLop(drSk("ID"))
-    End Function
 
     Private Sub UpdateSk(drSk As DataRow)
 

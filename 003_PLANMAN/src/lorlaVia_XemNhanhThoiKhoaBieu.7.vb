@@ -54,7 +54,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             ' row's ID (only the focused row itself when that ID is 0), and each one is saved
             ' through UpdateSk.
             For index = 0 To dtSuKienLopHocPhan.Count - 1
-                If (dtSuKienLopHocPhan(index)("Chon") Or (dtSuKienLopHocPhan(index)("ID") = rowFocus("ID") And (rowFocus("ID") <> 0 Or dtSuKienLopHocPhan(index).Row Is rowFocus))) AndAlso CoTheSuaSk(dtSuKienLopHocPhan(index)) Then
+                If (dtSuKienLopHocPhan(index)("Chon") Or (dtSuKienLopHocPhan(index)("ID") = rowFocus("ID") And (rowFocus("ID") <> 0 Or dtSuKienLopHocPhan(index).Row Is rowFocus))) AndAlso Not SuKienBiKhoa(dtSuKienLopHocPhan(index).Row, False) Then
                     dtSuKienLopHocPhan(index)("Thu") = luThu.EditValue
                     UpdateSk(dtSuKienLopHocPhan(index))
                 End If
@@ -85,7 +85,7 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
             For index = 0 To dtSuKienLopHocPhan.Count - 1
                 ' This is the same rule as for the day: ticked rows plus rows with the focused ID
                 ' get the period and are saved.
-                If (dtSuKienLopHocPhan(index)("Chon") Or (dtSuKienLopHocPhan(index)("ID") = rowFocus("ID") And (rowFocus("ID") <> 0 Or dtSuKienLopHocPhan(index).Row Is rowFocus))) AndAlso CoTheSuaSk(dtSuKienLopHocPhan(index)) Then
+                If (dtSuKienLopHocPhan(index)("Chon") Or (dtSuKienLopHocPhan(index)("ID") = rowFocus("ID") And (rowFocus("ID") <> 0 Or dtSuKienLopHocPhan(index).Row Is rowFocus))) AndAlso Not SuKienBiKhoa(dtSuKienLopHocPhan(index).Row, False) Then
                     dtSuKienLopHocPhan(index)("Tiet") = luTiet.EditValue
                     UpdateSk(dtSuKienLopHocPhan(index))
 
