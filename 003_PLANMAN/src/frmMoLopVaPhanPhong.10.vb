@@ -359,7 +359,7 @@ WHERE a.ID_lop_tc = " & ID_lop_tc & " AND a.Duyet = 1 AND a.Huy_dang_ky = 0 " & 
                 ' Each sheet is named after its class, so Excel's sheet-name rules apply to class
                 ' names: at most 31 characters, some characters forbidden, and names unique within
                 ' the workbook.
-                TemExcelSheet.Name = GetTenSheetKhongTrung(TemExcelDoc, table_lops.Rows(i)("Ten_lop_tc").ToString)
+                TemExcelSheet.Name = TenSheetHopLe(table_lops.Rows(i)("Ten_lop_tc").ToString, TemExcelDoc)
                 ' The sheet is copied into the output, so reloading the template on the next pass
                 ' does not affect sheets already added.
                 TemExcelDoc.Worksheets.AddCopy(TemExcelSheet)
@@ -381,26 +381,4 @@ WHERE a.ID_lop_tc = " & ID_lop_tc & " AND a.Duyet = 1 AND a.Huy_dang_ky = 0 " & 
             SplashScreenManager.CloseForm(False)
         End Try
     End Sub
-
-    Private Function GetTenSheetKhongTrung(ByVal book As Workbook, ByVal ten As String) As String
-        Dim goc As String = If(ten.Length > 31, ten.Substring(0, 31), ten)
-        Dim ketQua As String = goc
-        Dim n As Integer = 1
-        Dim trung As Boolean = True
-        While trung
-            trung = False
-            For k As Integer = 0 To book.Worksheets.Count - 1
-                If String.Equals(book.Worksheets(k).Name, ketQua, StringComparison.OrdinalIgnoreCase) Then
-                    trung = True
-                    Exit For
-                End If
-            Next
-            If trung Then
-                n += 1
-                Dim hauTo As String = "(" & n & ")"
-                ketQua = If(goc.Length + hauTo.Length > 31, goc.Substring(0, 31 - hauTo.Length), goc) & hauTo
-            End If
-        End While
-        Return ketQua
-    End Function
 End Class

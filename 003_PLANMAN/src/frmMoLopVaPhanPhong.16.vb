@@ -224,7 +224,7 @@ Partial Public Class frmMoLopVaPhanPhong
 
                 Dim sheetTemp As Worksheet = workbookOld.Worksheets(0)
 
-                sheetTemp.Name = GetTenSheetKhongTrung(workbook, ldtLTC.Rows(i)("Ten_lop_tc").ToString)
+                sheetTemp.Name = TenSheetHopLe(ldtLTC.Rows(i)("Ten_lop_tc").ToString, workbook)
 
                 ' The sheet is copied into the output workbook, so the scratch workbook can be
                 ' reloaded for the next class.

@@ -297,31 +297,4 @@ ORDER BY a.Tuan_thu", False, CacheConnect.CacheExpiryTime.FiveMinutes)
         End Try
 
     End Sub
-
-    Private Function TenSheetHopLe(ten As String, wb As Spire.Xls.Workbook) As String
-        For Each c As Char In ":\/?*[]"
-            ten = ten.Replace(c, "_"c)
-        Next
-        ten = ten.Trim().Trim("'"c)
-        If ten = "" Then ten = "Sheet"
-        If ten.Length > 31 Then ten = ten.Substring(0, 31)
-        Dim goc As String = ten
-        Dim so As Integer = 1
-        Dim trung As Boolean = True
-        While trung
-            trung = False
-            For i As Integer = 0 To wb.Worksheets.Count - 1
-                If String.Equals(wb.Worksheets(i).Name, ten, StringComparison.OrdinalIgnoreCase) Then
-                    trung = True
-                    Exit For
-                End If
-            Next
-            If trung Then
-                so += 1
-                Dim hauTo As String = " (" & so & ")"
-                ten = goc.Substring(0, Math.Min(goc.Length, 31 - hauTo.Length)) & hauTo
-            End If
-        End While
-        Return ten
-    End Function
 End Class

@@ -221,7 +221,7 @@ WHERE b.ID_phong_thi = {0}" & IIf(tgInLocBoSinhVienGhiChuThi.Checked, " AND ISNU
                     Dim newSheet As Worksheet = workbook1.Worksheets((0))
                     ' Excel sheet names must be unique within a workbook and at most 31 characters
                     ' long.
-                    newSheet.Name = TenSheetHopLe(workbook, rwMonThi("So_phong") & "-" & rwMonThi("Ten_mon"))
+                    newSheet.Name = TenSheetHopLe(rwMonThi("So_phong") & "-" & rwMonThi("Ten_mon"), workbook)
                     workbook.Worksheets.AddCopy(newSheet)
                     ms.Close()
 
@@ -248,28 +248,6 @@ WHERE b.ID_phong_thi = {0}" & IIf(tgInLocBoSinhVienGhiChuThi.Checked, " AND ISNU
             SplashScreenManager.CloseForm(False)
         End Try
     End Sub
-
-    Private Function TenSheetHopLe(wb As Workbook, ten As String) As String
-        For Each c As Char In New Char() {"\"c, "/"c, "?"c, "*"c, "["c, "]"c, ":"c}
-            ten = ten.Replace(c, "_"c)
-        Next
-        If ten.Length > 31 Then ten = ten.Substring(0, 31)
-        Dim ketQua As String = ten
-        Dim soThuTu As Integer = 1
-        Dim trung As Boolean = True
-        While trung
-            trung = False
-            For Each ws As Worksheet In wb.Worksheets
-                If String.Equals(ws.Name, ketQua, StringComparison.OrdinalIgnoreCase) Then trung = True
-            Next
-            If trung Then
-                soThuTu += 1
-                Dim hauTo As String = "(" & soThuTu & ")"
-                ketQua = ten.Substring(0, Math.Min(ten.Length, 31 - hauTo.Length)) & hauTo
-            End If
-        End While
-        Return ketQua
-    End Function
 
 
 End Class

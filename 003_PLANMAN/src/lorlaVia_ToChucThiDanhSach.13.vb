@@ -180,7 +180,7 @@ ORDER BY {strOrderBy}", False, CacheConnect.CacheExpiryTime.FiveMinutes)
                     rpStream.Position = 0
                     workbook.LoadFromStream(rpStream)
                     Dim worksheet As Worksheet = workbook.Worksheets()(0)
-                    worksheet.Name = TenSheetHopLe(workbookMain, iRow("So_phong") & "-" & iRow("Ten_mon"))
+                    worksheet.Name = TenSheetHopLe(iRow("So_phong") & "-" & iRow("Ten_mon"), workbookMain)
                     workbookMain.Worksheets.AddCopy(worksheet)
                     rpStream.Close()
                 Next

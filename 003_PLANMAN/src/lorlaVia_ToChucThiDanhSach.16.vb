@@ -282,7 +282,7 @@ WHERE b.ID_phong_thi = {0}" & IIf(tgInLocBoSinhVienGhiChuThi.Checked, " AND ISNU
                     ' By this point Ten_lop already holds the joined class list. The sheet is
                     ' named from that list plus the room number, or from room number and subject
                     ' when the room returned no candidates, cut to a valid name no other sheet has.
-                    workSheet.Name = TenSheetHopLe(xlsBook, IIf(tblThiChinh.Rows.Count > 0, tblThiChinh.Rows(0).Item("Ten_lop") & "-" & rowPhong("So_phong"), rowPhong("So_phong") & "-" & rowPhong("Ten_mon")))
+                    workSheet.Name = TenSheetHopLe(IIf(tblThiChinh.Rows.Count > 0, tblThiChinh.Rows(0).Item("Ten_lop") & "-" & rowPhong("So_phong"), rowPhong("So_phong") & "-" & rowPhong("Ten_mon")), xlsBook)
 
                     ' Copies the sheet into the output book before the scratch workbook is
                     ' reloaded for the next room.
