@@ -85,10 +85,10 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                         mDen_ngay = grvSuKien.GetRowCellValue(rowIndex, "Den_ngay")
                         If IdSuKienSelect > 0 Then
                             Dim dr = mListSuKien.Where(Function(p) p.ID = IdSuKienSelect).FirstOrDefault()
-                            ' The copy is taken before any change, so the change log keeps the
-                            ' values the event had before this drop.
-                            Dim dr_orig = dr.Copy
                             If Not IsNothing(dr) Then
+                                ' The copy is taken before any change, so the change log keeps the
+                                ' values the event had before this drop.
+                                Dim dr_orig = dr.Copy
                                 ' The clash check uses the session's dates from the grid row, not
                                 ' from the stored model.
                                 Dim mess As String = isTrungLichPhongHocMessage(dr, CInt(dataOfDrag("ID_phong")), dr.Thu, dr.Tiet, mTu_ngay, mDen_ngay)
@@ -115,8 +115,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                         mDen_tuan = mbllThoiKhoaBieu.bllSuKienTinChi.ConvertToTuanInDB(mDen_tuan)
                         If IdSuKienSelect > 0 Then
                             Dim dr = mListSuKien.Where(Function(p) p.ID = IdSuKienSelect).FirstOrDefault()
-                            Dim dr_orig = dr.Copy
                             If Not IsNothing(dr) Then
+                                Dim dr_orig = dr.Copy
                                 Dim mess As String = isTrungLichGiaoVienMessage(dr, dataOfDrag("ID_cb"), dr.Thu, dr.Tiet, mTu_ngay, mDen_ngay)
                                 If mess <> "" Then
                                     If MessageBox.Show(mess & ". Nhấn Yes nếu bạn vẫn muốn xếp giáo viên này!", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
@@ -146,12 +146,12 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                         Dim setDoiTuan As String = "Tu_nam,Tu_tuan,Tu_ngay"
                         ' The column the row is dropped on decides whether the start or the end of
                         ' the range changes.
-                        If setDoiTuan.Split(",").Contains(hitInfo.Column.FieldName) Then
+                        If hitInfo.Column IsNot Nothing AndAlso setDoiTuan.Split(",").Contains(hitInfo.Column.FieldName) Then
                             ' Từ tuần
                             If IdSuKienSelect > 0 Then
                                 Dim drSk = mListSuKien.Where(Function(p) p.ID = IdSuKienSelect).FirstOrDefault()
-                                Dim drSk_F8 = drSk.Copy
                                 If Not IsNothing(drSk) Then
+                                    Dim drSk_F8 = drSk.Copy
                                     ' A new start year and week are paired with the existing end.
                                     ' A non-empty result means the change was rejected.
                                     mReturn = DoiTuan(IdSuKienSelect, dataOfDrag("Nam"), drSk.Den_nam, dataOfDrag("Tuan_thu"), drSk.Den_tuan, drSk.So_tiet)
@@ -178,12 +178,12 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                                     End If
                                 End If
                             End If
-                        ElseIf "Den_nam,Den_tuan,Den_ngay".Split(",").Contains(hitInfo.Column.FieldName) Then
+                        ElseIf hitInfo.Column IsNot Nothing AndAlso "Den_nam,Den_tuan,Den_ngay".Split(",").Contains(hitInfo.Column.FieldName) Then
                             ' Đến tuần
                             If IdSuKienSelect > 0 Then
                                 Dim drSk = mListSuKien.Where(Function(p) p.ID = IdSuKienSelect).FirstOrDefault()
-                                Dim drSk_F8 = drSk.Copy
                                 If Not IsNothing(drSk) Then
+                                    Dim drSk_F8 = drSk.Copy
                                     ' A new end year and week are paired with the existing start.
                                     mReturn = DoiTuan(IdSuKienSelect, drSk.Tu_nam, dataOfDrag("Nam"), drSk.Tu_tuan, dataOfDrag("Tuan_thu"), drSk.So_tiet)
                                     If IdSuKienSelect <= 0 Or mReturn <> String.Empty Then
