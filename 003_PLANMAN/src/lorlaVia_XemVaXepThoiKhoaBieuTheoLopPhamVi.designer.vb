@@ -1750,7 +1750,7 @@ Partial Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
         '
         Me.DropDownButton4.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DropDownButton4.DropDownArrowStyle = DevExpress.XtraEditors.DropDownArrowStyle.Hide
-        Me.DropDownButton4.DropDownControl = Me.CaiDatKhucVucGiaoVien
+        Me.DropDownButton4.DropDownControl = Me.CaiDatKhuVucPhongHoc
         Me.DropDownButton4.ImageOptions.Image = My.Resources.Resources.groupfieldcollection_16x16
         Me.DropDownButton4.Location = New System.Drawing.Point(377, 7)
         Me.DropDownButton4.Name = "DropDownButton4"
