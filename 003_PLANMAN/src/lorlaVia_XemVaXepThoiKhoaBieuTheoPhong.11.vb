@@ -105,7 +105,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
             mID_lops = CType(sender, DevExpress.XtraEditors.BaseEdit).EditValue
             Call LoadLopTinChi()
         Catch ex As Exception
-
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -390,8 +390,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
     End Sub
 
     ''' <summary>
-    ''' Reverts the most recent recorded change. Before writing, the current state of that session
-    ''' is copied onto the redo list, so Redo can restore it.
+    ''' Reverts the most recent recorded change. Once the write succeeds, the current state of that
+    ''' session is copied onto the redo list, so Redo can restore it.
     ''' </summary>
     Private Sub Undo()
         Try
@@ -405,11 +405,11 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
             Dim objects_undo = mListSuKienThayDoi(mListSuKienThayDoi.Count - 1)
 
             Dim oldObject = mListSuKien.Where(Function(n) n.ID = objects_undo.ID).FirstOrDefault()
-            mListSuKienReThayDoi.Add(oldObject.Copy)
 
             ' The stored values are saved first; the grid row and the in-memory session are
             ' patched only after that call returns.
             mbllThoiKhoaBieu.bllSuKienTinChi.Update(objects_undo, mNam_hoc)
+            mListSuKienReThayDoi.Add(oldObject.Copy)
             Dim view As DataView = grvSuKien.DataSource
             For i As Integer = 0 To view.Count - 1
 
@@ -489,8 +489,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
             Dim objects_Redo = mListSuKienReThayDoi(mListSuKienReThayDoi.Count - 1)
 
             Dim oldObject = mListSuKien.Where(Function(n) n.ID = objects_Redo.ID).FirstOrDefault()
-            mListSuKienThayDoi.Add(oldObject.Copy)
             mbllThoiKhoaBieu.bllSuKienTinChi.Update(objects_Redo, mNam_hoc)
+            mListSuKienThayDoi.Add(oldObject.Copy)
             Dim view As DataView = grvSuKien.DataSource
             For i As Integer = 0 To view.Count - 1
 
