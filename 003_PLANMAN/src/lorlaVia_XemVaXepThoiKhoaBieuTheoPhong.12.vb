@@ -182,7 +182,9 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
             If CType(mfrm.Tag, Boolean) Then
                 SetColInGridView()
             End If
+            mfrm.Dispose()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -215,12 +217,12 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                     Dim mdtSuKien As DataTable = CType(grvSuKien.DataSource, DataView).ToTable()
                     Dim mdtSuKienTmp As DataTable = SelectToTable(mdtSuKien, String.Format("ID IN ({0})", strIDSugKien))
 
-                    Dim _mousePos As Point = grvTKB.GridControl.PointToClient(Control.MousePosition)
+                    Dim _mousePos As Point = Control.MousePosition
 
                     lorlaVia_ShowSuKien.FormBorderStyle = FormBorderStyle.SizableToolWindow
                     lorlaVia_ShowSuKien.StartPosition = FormStartPosition.Manual
                     ' The popup is placed 20 by 50 pixels away from the pointer position measured
-                    ' in grid coordinates.
+                    ' in screen coordinates.
                     lorlaVia_ShowSuKien.Location = New Point(_mousePos.X + 20, _mousePos.Y + 50)
                     lorlaVia_ShowSuKien.grcDanhSach.DataSource = mdtSuKienTmp
                     lorlaVia_ShowSuKien.mID_lop_tc_goc = mID_lop_tc
@@ -408,8 +410,9 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                     Dim strTuan As String = InputBox("Nhập tuần muốn ngắt", "Nhập", "", -1, -1)
                     If IsNumeric(strTuan) Then
                         Dim mTuan As Integer = CInt(strTuan)
-                        ' The cut week must lie within the series' own range, ends included.
-                        If Not (mTuan < TuTuan OrElse mTuan > DenTuan) Then
+                        ' The cut week must lie within the series' own range, from the start week
+                        ' up to the week before the end week.
+                        If Not (mTuan < TuTuan OrElse mTuan >= DenTuan) Then
                             ' The series to cut is looked up by mID, not read from the focused
                             ' row, so mID must already hold that session's ID.
                             Dim skNgat As Su_kienModel = mListSuKien.Where(Function(x) x.ID = mID).FirstOrDefault()
@@ -451,7 +454,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                             LoadLopTinChi()
                             LoadLich()
                         Else
-                            Thongbao("Tuần nhập phải lớn hơn hoặc bằng tuần bắt đầu và nhỏ hơn hoặc bằng tuần kết thúc", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                            Thongbao("Tuần nhập phải lớn hơn hoặc bằng tuần bắt đầu và nhỏ hơn tuần kết thúc", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                         End If
                     Else
                         Thongbao("Tuần phải là số", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -460,6 +463,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
