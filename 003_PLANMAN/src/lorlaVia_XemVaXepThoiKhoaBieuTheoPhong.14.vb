@@ -154,6 +154,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                 End If
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
@@ -177,7 +178,9 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
             ' it.
             exportWorkbook.Worksheets.AddCopy(sheet)
 
+            ms.SetLength(0)
             grvSuKien.ExportToXlsx(ms, xlsOptions)
+            ms.Position = 0
             template.LoadFromStream(ms)
             Dim sheet1 = template.Worksheets(0)
             sheet1.Name = "Sự kiện"
@@ -191,6 +194,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                 System.Diagnostics.Process.Start(fileSave.FileName)
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
@@ -230,7 +234,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                 JOIN PLAN_MonTinChi_TC c ON c.ID_mon_tc = b.ID_mon_tc
                                 WHERE Ky_dang_ky = {mKy_dang_ky} AND
                                 a.ID_phong = dmPhongHoc.ID_phong AND a.Tu_ngay <= '{mdlCommon.ConvertDateToStringSql(CDate(kq.Split("-")(1)))}' AND '{mdlCommon.ConvertDateToStringSql(CDate(kq.Split("-")(0)))}' <= a.Den_ngay
-                                AND {CInt(kq1.Split("-")(0))}<=    (Tiet + So_tiet) AND Tiet  <= {CInt(kq1.Split("-")(1))})
+                                AND {CInt(kq1.Split("-")(0))}<=    (Tiet + So_tiet) AND (Tiet + 1)  <= {CInt(kq1.Split("-")(1))})
 GROUP BY Ten_nha, Ten_tang"
             Dim dtPhongTrong = Connect.SelectTable(sqlQuery, False, 300)
             Dim strTitle = "DANH SÁCH PHÒNG CÒN TRỐNG" & vbNewLine &
@@ -264,10 +268,10 @@ GROUP BY Ten_nha, Ten_tang"
             Dim dtSuKien = Connect.SelectTable(sql, False, 300)
             For i = 0 To dtAllPhong.Rows.Count - 1
                 Dim dem = 0
-                ' Only weeks whose start is on or before the start of the selected from-week are
-                ' counted.
+                ' Only weeks whose start lies from the start of the selected from-week to the
+                ' start of the selected to-week are counted.
                 For k = 0 To mdtKeHoachTuan.Rows.Count - 1
-                    If mdtKeHoachTuan.Rows(k)("Tu_ngay") <= luTu_tuan.GetSelectedDataRow()("Tu_ngay") Then
+                    If mdtKeHoachTuan.Rows(k)("Tu_ngay") >= luTu_tuan.GetSelectedDataRow()("Tu_ngay") AndAlso mdtKeHoachTuan.Rows(k)("Tu_ngay") <= luDen_tuan.GetSelectedDataRow()("Tu_ngay") Then
                         ' The day range runs from mThu_bat_dau to mThu_ket_thuc, both inclusive.
                         For j = mThu_bat_dau To mThu_ket_thuc
                             ' This test is for the morning block, zero-based periods 0 to 4. A
