@@ -203,7 +203,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
         ' Me. is required because the parameter mkhMonCT hides the field of the same name; without
         ' it the assignment would target the parameter.
         Me.mkhMonCT = mkhMonCT
-        mdtThietLapTongTiet = mkhMonCT.dtThietLapTongTiet
+        If mkhMonCT IsNot Nothing Then mdtThietLapTongTiet = mkhMonCT.dtThietLapTongTiet
     End Sub
 
     ''' <summary>
