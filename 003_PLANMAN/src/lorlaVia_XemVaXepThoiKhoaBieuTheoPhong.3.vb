@@ -69,7 +69,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
             FillTuanThu()
 
             ' mNam_hoc must hold two years separated by "-". Without the dash the index throws,
-            ' and the empty Catch skips the rest of loading. A holiday is kept if its start or end
+            ' and the Catch reports the error and skips the rest of loading. A holiday is kept if its start or end
             ' falls in either year.
             Dim dtTemp As DataTable = Connect.SelectTable(
                 " SELECT a.*, '' AS Thus, CASE WHEN DATEPART(DW, a.Tu_ngay) = 1 THEN 6 ELSE DATEPART(DW, a.Tu_ngay) - 2 END AS Tu_thu, 
@@ -130,8 +130,10 @@ WHERE YEAR(Tu_ngay) = " + CInt(Val(mNam_hoc.Split("-")(0))).ToString() + " OR YE
 
             Me.grvTKB.RowHeight = CInt(spEditHight.Value)
         Catch ex As Exception
+            SplashScreenManager.CloseForm(False)
+            XtraMessageBox.Show(ex.Message)
         Finally
-            ' This runs on success and on any swallowed error, so the wait form never stays open.
+            ' This runs on success and on any caught error, so the wait form never stays open.
             SplashScreenManager.CloseForm(False)
         End Try
     End Sub
