@@ -132,7 +132,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                     If Not IsNumeric(dr("Den_tuan").ToString) Then
                                         Continue For
                                     End If
-                                    If dr("Thus").ToString.Split(",").Contains(sk.Thu) And dr("Tu_tuan") <= sk.Den_tuan And dr("Den_tuan") >= sk.Tu_tuan Then
+                                    If dr("Thus").ToString.Split(",").Contains(sk.Thu) And If(sk.Tu_tuan <= sk.Den_tuan, dr("Tu_tuan") <= sk.Den_tuan And dr("Den_tuan") >= sk.Tu_tuan, dr("Tu_tuan") <= sk.Den_tuan Or dr("Den_tuan") >= sk.Tu_tuan) Then
                                         So_tiet_da_xep += sk.So_tiet
                                     End If
                                 Next
@@ -330,11 +330,11 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                 Dim Tu_ngay As Date = luTu_tuan.GetSelectedDataRow("Tu_ngay")
                 Dim Den_ngay As Date = luDen_tuan.GetSelectedDataRow("Den_ngay")
                 Dim listSuKien As List(Of Su_kienModel)
-                ' Only sessions whose date range contains the start date of the From week are
-                ' kept. The To week does not narrow this list.
+                ' Only sessions whose date range overlaps the selected weeks, from the start of
+                ' the From week to the end of the To week, are kept.
                 listSuKien = mListSuKien.
                     Where(Function(x)
-                              Return (x.Tu_ngay <= Tu_ngay And x.Den_ngay >= Tu_ngay)
+                              Return (x.Tu_ngay <= Den_ngay And x.Den_ngay >= Tu_ngay)
                           End Function).ToList
 
                 If Not IsNothing(MySukien) Then
