@@ -93,7 +93,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                     Dim ID_Mon As Integer = grvSuKien.GetFocusedDataRow()("ID_mon")
                     Dim drMon = mdtMon.Select("ID_mon='" & ID_Mon & "'")
                     If drMon.Length > 0 Then
-                        ID_bm = IIf(IsNumeric(drMon(0)("ID_bm")), IIf(drMon(0)("ID_bm") = 0, -1, drMon(0)("ID_bm")), -1)
+                        ID_bm = If(IsNumeric(drMon(0)("ID_bm")), If(CInt(drMon(0)("ID_bm")) = 0, -1, CInt(drMon(0)("ID_bm"))), -1)
                     End If
                 End If
                 mdtLichBanGiaoVien = mbllThoiKhoaBieu.LichBanGiaoVienFullGiaiDoan(mTu_ngay, mDen_ngay, ID_cb, ID_bm, mdtTiets.DefaultView.ToTable(), True)
@@ -234,8 +234,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
 
         Dim minDate As Date = GetTuNgay(Tu_nam, Tu_tuan)
         Dim maxDate As Date = GetDenNgay(Den_nam, Den_tuan)
-        If IsNothing(minDate) Then Return False
-        If IsNothing(maxDate) Then Return False
+        If minDate = Nothing Then Return False
+        If maxDate = Nothing Then Return False
 
         ' Two date ranges overlap when each starts on or before the other's end. The period test
         ' checks whether tiet falls inside c's span; for example, c.Tiet = 3 with So_tiet = 2
