@@ -21,12 +21,12 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
     ''' <summary>
     ''' Handles three drops onto the timetable grid. A session row from dtSuKien places that
     ''' session. A slot row from dtTKB moves an existing slot. A teacher row from dtGiaoVien assigns
-    ''' that teacher to the focused session. The lock check runs before the dragged data is
-    ''' inspected.
+    ''' that teacher to the focused session. The lock check runs first and lets only teacher
+    ''' drops through.
     ''' </summary>
     Private Sub grcDanhSach_DragDrop(sender As Object, e As System.Windows.Forms.DragEventArgs) Handles grcTKB.DragDrop
         'Setup Kéo Và Thả đối tượng quản lý đào tạo'
-        If Me.Locked Then
+        If Me.Locked AndAlso Not (TypeOf e.Data.GetData(GetType(DataRow)) Is DataRow AndAlso CType(e.Data.GetData(GetType(DataRow)), DataRow).Table.TableName.ToLower = "dtgiaovien") Then
             Thongbao("Lịch học đã bị khóa, bạn chỉ có thể xếp giáo viên. Vui lòng mở khóa để có thể thay đổi lịch học.", MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
             Exit Sub
         End If
@@ -44,6 +44,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                         Exit Sub
                     End If
                     Dim hitInfoDestination As GridHitInfo = grvTKB.CalcHitInfo(grdDestination.PointToClient(New System.Drawing.Point(e.X, e.Y)))
+                    If hitInfoDestination.Column Is Nothing Then Exit Sub
                     Dim strCol As String = hitInfoDestination.Column.FieldName.ToString
                     ' Room columns are named "Phong_<id>_show". Stripping leaves the room id, so
                     ' "Phong_12_show" becomes "12". Columns such as TietID do not become numeric
@@ -111,6 +112,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                             If Not IsNothing(objSK) Then
                                 Dim oldThu As Integer = objSK.Thu
                                 Dim oldTiet As Integer = objSK.Tiet
+                                Dim oldPhong = objSK.ID_phong
                                 'Set thứ tiết thực hành'
                                 objSK.Thu = ThuDestination
                                 objSK.Tiet = TietDestination
@@ -123,6 +125,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                     If answerConflict = DialogResult.No Then
                                         objSK.Thu = oldThu
                                         objSK.Tiet = oldTiet
+                                        objSK.ID_phong = oldPhong
                                         Exit Sub
                                     End If
                                 End If
@@ -135,6 +138,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                         If check = DialogResult.No Then
                                             objSK.Thu = oldThu
                                             objSK.Tiet = oldTiet
+                                            objSK.ID_phong = oldPhong
                                             Exit Sub
                                         End If
                                     End If
@@ -165,6 +169,10 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                             If Not String.IsNullOrEmpty(nguoidy) AndAlso IsNumeric(nguoidy) Then
                                 Dim idGiaoVien = CInt(nguoidy)
                                 Dim objSK = (From p In mListSuKien Where p.ID = idGiaoVien).FirstOrDefault
+                                If objSK IsNot Nothing AndAlso objSK.Locked Then
+                                    MessageBox.Show("Sự kiện đang khóa, bạn không thể thay đổi", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                    Exit Sub
+                                End If
                                 Dim rowHandleDestination = hitInfoDestination.RowHandle
                                 Dim TietDestination As Integer = Iif(IsNumeric(grvTKB.GetRowCellValue(rowHandleDestination, "TietID")), grvTKB.GetRowCellValue(rowHandleDestination, "TietID"), 0)
                                 Dim ThuDestination As Integer = Iif(IsNumeric(grvTKB.GetRowCellValue(rowHandleDestination, "ThuID")), grvTKB.GetRowCellValue(rowHandleDestination, "ThuID"), 0)
@@ -202,6 +210,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                 If Not IsNothing(objSK) Then
                                     Dim oldThu As Integer = objSK.Thu
                                     Dim oldTiet As Integer = objSK.Tiet
+                                    Dim oldPhong = objSK.ID_phong
                                     'Set thứ tiết thực hành'
                                     objSK.Thu = ThuDestination
                                     objSK.Tiet = TietDestination
@@ -212,6 +221,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                         If answerConflict = DialogResult.No Then
                                             objSK.Thu = oldThu
                                             objSK.Tiet = oldTiet
+                                            objSK.ID_phong = oldPhong
                                             Exit Sub
                                         End If
                                     End If
@@ -222,6 +232,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                             If check = DialogResult.No Then
                                                 objSK.Thu = oldThu
                                                 objSK.Tiet = oldTiet
+                                                objSK.ID_phong = oldPhong
                                                 Exit Sub
                                             End If
                                         End If
@@ -255,15 +266,15 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                     ' Only cells showing a session marker accept a teacher. An empty cell shows a
                     ' prompt and stops.
                     If buoi_hoc = String.Empty Then MessageBox.Show("Vui lòng thả vào các buổi học (số #1, #2 ,..).") : Exit Sub
-                    ' The session comes from the focused ID_lop_tc of grvSuKien. It is -1 when
+                    ' The session comes from the focused ID of grvSuKien. It is -1 when
                     ' that value is not numeric.
-                    Dim id_sk As Integer = IIf(IsNumeric(grvSuKien.GetFocusedDataRow("ID_lop_tc")), grvSuKien.GetFocusedDataRow("ID_lop_tc"), -1)
+                    Dim id_sk As Integer = IIf(IsNumeric(grvSuKien.GetFocusedDataRow("ID")), grvSuKien.GetFocusedDataRow("ID"), -1)
                     ' The marker text is "#" followed by a number, so "#2" converts to 2.
                     Dim Buoi As Integer = buoi_hoc.Replace("#", String.Empty)
                     'Update su kien'
                     Dim objSK = (From p In mListSuKien Where p.ID = id_sk).FirstOrDefault
-                    Dim objSKOrigin = objSK.Copy
                     If Not IsNothing(objSK) Then
+                        Dim objSKOrigin = objSK.Copy
                         ' A locked session ignores the teacher drop without any message.
                         If Not objSK.Locked Then
                             Dim oldId_cb As String = objSK.ID_cb
