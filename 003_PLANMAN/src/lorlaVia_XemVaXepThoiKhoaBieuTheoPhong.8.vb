@@ -63,8 +63,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                 Dim su_kien = mListSuKien.Where(Function(x) x.ID = IDSuKien).FirstOrDefault()
                                 ' Snapshot taken before Set_phong_hoc so the entry logged below
                                 ' keeps the session as it was before the room change.
-                                Dim su_kienOld = su_kien.Copy()
                                 If Not IsNothing(su_kien) Then
+                                    Dim su_kienOld = su_kien.Copy()
                                     Dim sData As String = isTrungLichPhongHocMessage(su_kien, CType(mDrSour("ID_phong"), Integer), su_kien.Thu, su_kien.Tiet, mTu_ngay, mDen_ngay)
                                     ' An empty message means no room clash; with a clash,
                                     ' answering Yes still assigns the room.
@@ -102,8 +102,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                 ' su_kien is the copy taken before Set_giao_vien runs, so the
                                 ' logged entry keeps the old lecturer while suKienCheck is the one
                                 ' changed.
-                                Dim su_kien As Su_kienModel = suKienCheck.Copy()
                                 If Not IsNothing(suKienCheck) Then
+                                    Dim su_kien As Su_kienModel = suKienCheck.Copy()
                                     Dim sData As String = isTrungLichGiaoVienMessage(suKienCheck, CType(mDrSour("ID_cb"), String), suKienCheck.Thu, suKienCheck.Tiet, mTu_ngay, mDen_ngay)
                                     If sData <> "" Then
                                         If MessageBox.Show(sData & ". Nhấn Yes nếu bạn vẫn muốn xếp giáo viên này!", "Xác nhận", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
@@ -131,11 +131,11 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                             ' True once the drop is done.
                             loader = False
                             'Đoạn này xử lý chuyển một tuần rồng sang tuần học với trường hợp tuần, ngày bắt đầu học và kết thúc
-                            If "Tu_nam,Tu_tuan,Tu_ngay".Split(","c).Contains(mhi.Column.FieldName) Then
+                            If mhi.Column IsNot Nothing AndAlso "Tu_nam,Tu_tuan,Tu_ngay".Split(","c).Contains(mhi.Column.FieldName) Then
                                 If IDSuKien > 0 Then
                                     Dim bin_ As Su_kienModel = mListSuKien.Where(Function(x) x.ID = IDSuKien).FirstOrDefault()
-                                    Dim bin_new As Su_kienModel = bin_.Copy()
                                     If Not IsNothing(bin_) Then
+                                        Dim bin_new As Su_kienModel = bin_.Copy()
                                         ' Đã kiểm tra khớp thì tiến hành update dữ liệu
                                         Dim Thong_bao_loi As String = DoiTuan(IDSuKien, CType(mDrSour("Nam"), Integer), bin_.Den_nam, CType(mDrSour("Tuan_thu"), Integer), bin_.Den_tuan, bin_.So_tiet)
                                         If IDSuKien <= 0 Or Thong_bao_loi <> String.Empty Then
@@ -154,11 +154,11 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                                     End If
                                 End If
                                 'Đoạn này xử lý chuyển một tuần rồng sang tuần học với trường hợp tuần, ngày bắt đầu học và kết thúc
-                            ElseIf "Den_nam,Den_tuan,Den_ngay".Split(","c).Contains(mhi.Column.FieldName) Then
+                            ElseIf mhi.Column IsNot Nothing AndAlso "Den_nam,Den_tuan,Den_ngay".Split(","c).Contains(mhi.Column.FieldName) Then
                                 If IDSuKien > 0 Then
                                     Dim bin_ As Su_kienModel = mListSuKien.Where(Function(x) x.ID = IDSuKien).FirstOrDefault()
-                                    Dim bin_new As Su_kienModel = bin_.Copy()
                                     If Not IsNothing(bin_) Then
+                                        Dim bin_new As Su_kienModel = bin_.Copy()
                                         ' Đã kiểm tra khớp thì tiến hành update dữ liệu
                                         Dim Thong_bao_loi As String = DoiTuan(IDSuKien, bin_.Tu_nam, CType(mDrSour("Nam"), Integer), bin_.Tu_tuan, CType(mDrSour("Tuan_thu"), Integer), bin_.So_tiet)
                                         If IDSuKien <= 0 Or Thong_bao_loi <> String.Empty Then
