@@ -39,7 +39,7 @@ Public Class lorlaVia_Xem_LichGiang_TuanThu
                                             "WHERE b.ID_phong  <> a.ID_phong_lich_giang AND b.ID_phong > 0 AND e.Nam_hoc ='{0}'", cmbNamHoc.Text.Trim.Replace("'", "''")))
             grdDanhSachLop.DataSource = plan.HienThi_LichGiang_TuTuanDenTuan(cmbNamHoc.Text.Trim, Thu, cmbTu_tuan.Text.Trim, cmbDen_tuan.Text.Trim, cmbID_khoa.SelectedValue).DefaultView
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub lorlaVia_Xem_LichGiang_TuanThu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -71,6 +71,7 @@ Public Class lorlaVia_Xem_LichGiang_TuanThu
                 FillCombo(cmbDen_tuan, dtNam.DefaultView.ToTable)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub cmbTuan_thu_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTu_tuan.SelectedIndexChanged, cmbDen_tuan.SelectedIndexChanged
