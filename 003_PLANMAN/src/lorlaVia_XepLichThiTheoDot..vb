@@ -183,6 +183,10 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
 
                             Dim giovaocatj As String = grvDanhSach.GetRowCellValue(rowIndex, "Gio_bat_dau")
                             Dim tgbd As Integer = grvDanhSach.GetRowCellValue(rowIndex, "Gio_bat_dau_code")
+                            If rowIndex + sotiet - 1 >= grvDanhSach.DataRowCount Then
+                                MessageBox.Show("Số tiết thi vượt quá khung giờ thi", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                Exit Sub
+                            End If
                             Dim tgkt As Integer = grvDanhSach.GetRowCellValue(rowIndex + sotiet - 1, "Gio_ket_thuc_code")
                             Dim ngaythi As Date = hi.Column.FieldName.ToString.Split("_")(1)
                             Dim id_dot_thi_phong As Integer = rowToInsert("ID_dot_thi_phong")
@@ -247,7 +251,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                                                                                       "WHERE a.ID_dot_thi_phong NOT IN (" & listPhong & ") AND " & vbNewLine &
                                                                                       "b.ID_sv IN (SELECT ID_sv FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (" & listPhong & ")) AND " & vbNewLine &
                                                                                       "CONVERT(DATE,a.Ngay_thi) = '" & ConvertDateToStringSql(ngaythi) & "' AND " & vbNewLine &
-                                                                                      "CONVERT(INT,tg.Gio_bat_dau_code) <= " & tgbd & " AND " & vbNewLine &
+                                                                                      "CONVERT(INT,tg.Gio_bat_dau_code) <= " & tgkt & " AND " & vbNewLine &
                                                                                       "CONVERT(INT,dg.Gio_ket_thuc_code) >= " & tgbd & " ORDER BY d.Ten_mon, a.Ten_phong, a.Ngay_thi, tg.Gio_bat_dau, l.Ten_lop, c.Ma_sv, c.Ho_ten", False, CacheConnect.CacheExpiryTime.FiveMinutes)
 
                                             If dt.Rows.Count > 0 Then
@@ -270,7 +274,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                                                                                       "STU_DanhSach ds ON e.ID_sv = ds.ID_sv JOIN " & vbNewLine &
                                                                                       "STU_Lop l ON l.ID_lop = ds.ID_lop JOIN " & vbNewLine &
                                                                                       "dmMonHoc mh ON mh.ID_mon = c.ID_mon " & vbNewLine &
-                                                                                      "WHERE a.ID_sv IN (SELECT ID_sv FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (" & listPhong & ")) AND d.Thu = " & Thu & " AND d.Tu_ngay <= '" & ConvertDateToStringSql(ngaythi) & "' AND d.Den_ngay >= '" & ConvertDateToStringSql(ngaythi) & "' AND CONVERT(INT,tg.Gio_bat_dau_code) <= " & tgbd & " AND CONVERT(INT,dg.Gio_ket_thuc_code) >= " & tgbd & vbNewLine &
+                                                                                      "WHERE a.ID_sv IN (SELECT ID_sv FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (" & listPhong & ")) AND d.Thu = " & Thu & " AND d.Tu_ngay <= '" & ConvertDateToStringSql(ngaythi) & "' AND d.Den_ngay >= '" & ConvertDateToStringSql(ngaythi) & "' AND CONVERT(INT,tg.Gio_bat_dau_code) <= " & tgkt & " AND CONVERT(INT,dg.Gio_ket_thuc_code) >= " & tgbd & vbNewLine &
                                                                                       "ORDER BY mh.Ten_mon, b.Ten_lop_hp", False, CacheConnect.CacheExpiryTime.FiveMinutes)
 
                                             If dt.Rows.Count > 0 Then
