@@ -40,10 +40,11 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                     Dim dtTietBatDau As DataRow() = mdtTiet.Select("Tiet = " & dr("Tu_tiet") - 1)
                     ' A period with no entry in mdtTiet skips the room silently.
                     If dtTietBatDau.Length = 0 Then Continue For
-                    ' Only the exam's start time is tested. Another event counts as a collision
-                    ' only when its start is at or before this value and its end is at or after
-                    ' it.
+                    ' Another event counts as a collision when its start is at or before the
+                    ' exam's end and its end is at or after the exam's start.
                     Dim Gio_bat_dau_code As Integer = dtTietBatDau(0)("Gio_bat_dau_code")
+                    Dim dtTietKetThuc As DataRow() = mdtTiet.Select("Tiet = " & (dr("Tu_tiet") - 2 + Math.Max(Val(dr("So_tiet").ToString), 1)))
+                    Dim Gio_ket_thuc_code As Integer = If(dtTietKetThuc.Length = 0, Gio_bat_dau_code, CInt(dtTietKetThuc(0)("Gio_ket_thuc_code")))
                     Dim ngay_thi As Date = CDate(dr("Ngay_thi").ToString)
 
                     ' This value is matched against d.Thu in the class query.
@@ -67,7 +68,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                             " dmGioHoc tg ON tg.Tiet = d.Tiet LEFT JOIN " &
                             " dmGioHoc dg ON dg.Tiet = (d.Tiet + d.So_tiet -1) AND d.Tiet > -1 JOIN " &
                             " STU_HoSoSinhVien e ON e.ID_sv = a.ID_sv " &
-                            " WHERE a.ID_sv = '" & dtSinhVien.Rows(sv_idx)("ID_sv") & "' AND d.Thu = " & ngay_thi_code & " AND d.Tu_ngay <= '" & ConvertDateToStringSql(ngay_thi) & "' AND d.Den_ngay >= '" & ConvertDateToStringSql(ngay_thi) & "' AND CONVERT(INT,tg.Gio_bat_dau_code) <= " & Gio_bat_dau_code & " AND CONVERT(INT,dg.Gio_ket_thuc_code) >= " & Gio_bat_dau_code,
+                            " WHERE a.ID_sv = '" & dtSinhVien.Rows(sv_idx)("ID_sv") & "' AND d.Thu = " & ngay_thi_code & " AND d.Tu_ngay <= '" & ConvertDateToStringSql(ngay_thi) & "' AND d.Den_ngay >= '" & ConvertDateToStringSql(ngay_thi) & "' AND CONVERT(INT,tg.Gio_bat_dau_code) <= " & Gio_ket_thuc_code & " AND CONVERT(INT,dg.Gio_ket_thuc_code) >= " & Gio_bat_dau_code,
                             False, CType(300, ESSConnect.CacheConnect.CacheExpiryTime)
                         )
                         'Kiểm tra trùng lịch học
@@ -101,7 +102,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                             " dmMonHoc d ON a.ID_mons = d.ID_mon " &
                             " WHERE a.ID_dot_thi_phong <> " & dr("ID_dot_thi_phong") & " AND b.ID_sv = '" & dtSinhVien.Rows(sv_idx)("ID_sv") & "' AND " &
                             " CONVERT(DATE,a.Ngay_thi) = '" & ConvertDateToStringSql(ngay_thi) & "' AND " &
-                            " CONVERT(INT,tg.Gio_bat_dau_code) <= " & Gio_bat_dau_code & " AND " &
+                            " CONVERT(INT,tg.Gio_bat_dau_code) <= " & Gio_ket_thuc_code & " AND " &
                             " CONVERT(INT,dg.Gio_ket_thuc_code) >= " & Gio_bat_dau_code,
                             False, CType(300, ESSConnect.CacheConnect.CacheExpiryTime)
                         )
@@ -115,7 +116,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                             dtr_new("Ten_mon") = dtr("Ten_mon")
                             dtr_new("Ten_phong") = dtr("Ten_phong")
                             dtr_new("Ngay_thi") = dtr("Ngay_thi")
-                            dtr_new("Tu_tiet") = dtr("Tu_tiet")
+                            dtr_new("Tu_tiet") = dtr("Tu_tiet") + 1
                             dtr_new("Ma_sv") = dtr("Ma_sv")
                             dtr_new("Ho_ten") = dtr("Ho_ten")
                             dtr_new("Ten_lop_hp") = ""
