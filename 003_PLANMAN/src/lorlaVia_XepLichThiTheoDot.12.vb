@@ -244,9 +244,9 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                         End If
                         If Not chkCheckTrungLichThi.Checked Then
                             ' Rooms in dsIdPhongThi are left out with NOT IN, so the group's own
-                            ' rooms never count as a clash with themselves. Only the new start is
-                            ' tested: a row clashes when its slot starts at or before gio_bat_dau
-                            ' and ends at or after it. gio_ket_thuc is not used here.
+                            ' rooms never count as a clash with themselves. A row clashes when its
+                            ' slot starts at or before gio_ket_thuc and ends at or after
+                            ' gio_bat_dau.
                             Dim dtThiTrungMon As DataTable = Connect.SelectTable(" SELECT d.Ten_mon, a.Ten_phong, a.Ngay_thi, tg.Gio_bat_dau, l.Ten_lop, c.Ma_sv, c.Ho_ten " &
                         " FROM TCT_DotThi_Phong a JOIN 
 TCT_DotThi_ThiSinh b ON b.ID_dot_thi_phong = a.ID_dot_thi_phong LEFT JOIN 
@@ -259,7 +259,7 @@ dmMonHoc d ON a.ID_mons = d.ID_mon
 WHERE a.ID_dot_thi_phong NOT IN (" & dsIdPhongThi & ") AND 
 b.ID_sv IN (SELECT ID_sv FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (" & dsIdPhongThi & ")) AND 
 CONVERT(DATE,a.Ngay_thi) = '" & ConvertDateToStringSql(ngay_thi) & "' AND 
-CONVERT(INT,tg.Gio_bat_dau_code) <= " & gio_bat_dau & " AND 
+CONVERT(INT,tg.Gio_bat_dau_code) <= " & gio_ket_thuc & " AND 
 CONVERT(INT,dg.Gio_ket_thuc_code) >= " & gio_bat_dau & " " &
                         "ORDER BY d.Ten_mon, a.Ten_phong, a.Ngay_thi, tg.Gio_bat_dau, l.Ten_lop, c.Ma_sv, c.Ho_ten", False, CacheConnect.CacheExpiryTime.FiveMinutes)
                             If dtThiTrungMon.Rows.Count > 0 Then
@@ -287,7 +287,7 @@ STU_HoSoSinhVien e ON e.ID_sv = a.ID_sv JOIN
 STU_DanhSach ds ON e.ID_sv = ds.ID_sv JOIN 
 STU_Lop l ON l.ID_lop = ds.ID_lop JOIN 
 dmMonHoc mh ON mh.ID_mon = c.ID_mon 
-WHERE a.ID_sv IN (SELECT ID_sv FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (" & dsIdPhongThi & ")) AND d.Thu = " & so_thu & " AND d.Tu_ngay <= '" & ConvertDateToStringSql(ngay_thi) & "' AND d.Den_ngay >= '" & ConvertDateToStringSql(ngay_thi) & "' AND CONVERT(INT,tg.Gio_bat_dau_code) <= " & gio_bat_dau & " AND CONVERT(INT,dg.Gio_ket_thuc_code) >= " & gio_bat_dau & "
+WHERE a.ID_sv IN (SELECT ID_sv FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (" & dsIdPhongThi & ")) AND d.Thu = " & so_thu & " AND d.Tu_ngay <= '" & ConvertDateToStringSql(ngay_thi) & "' AND d.Den_ngay >= '" & ConvertDateToStringSql(ngay_thi) & "' AND CONVERT(INT,tg.Gio_bat_dau_code) <= " & gio_ket_thuc & " AND CONVERT(INT,dg.Gio_ket_thuc_code) >= " & gio_bat_dau & "
 ORDER BY mh.Ten_mon, b.Ten_lop_hp", False, CacheConnect.CacheExpiryTime.FiveMinutes)
                             If dtLichHocTrung.Rows.Count > 0 Then
                                 If MessageBox.Show("Có sinh viên trùng với lịch học môn " & GetTableList(dtLichHocTrung, "Ten_mon") & ". Nhấn Yes để xuất chi tiết, nhấn No để thoát.", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = vbYes Then
