@@ -25,7 +25,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
             ' A non-numeric Tiet means the slot was cleared. Answering No puts the row's Tu_tiet
             ' back and blanks its start time. Answering Yes clears the slot in the database as
             ' well.
-            If IsNumeric(drValue("Tiet")) Then
+            If drValue IsNot Nothing AndAlso IsNumeric(drValue("Tiet")) Then
                 Tiet = drValue("Tiet")
                 GioBatDau = drValue("Gio_bat_dau_code")
                 GioKetThuc = drValue("Gio_ket_thuc_code")
@@ -52,6 +52,9 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
             If IsNumeric(drPhong("So_tiet").ToString) Then
                 so_tiet = CInt(drPhong("So_tiet").ToString)
             End If
+            ' The exam ends with its last period, Tiet + So_tiet - 1 (mdtTiet holds it one lower).
+            Dim drTietKetThuc As DataRow() = mdtTiet.Select("Tiet = " & Tiet + Math.Max(so_tiet, 1) - 2)
+            If drTietKetThuc.Length > 0 Then GioKetThuc = drTietKetThuc(0)("Gio_ket_thuc_code")
             Dim ID_dot_thi_phong As Integer = drPhong("ID_dot_thi_phong")
 
             ' The room and invigilator checks run unless both boxes are checked. Each student
@@ -112,11 +115,11 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
 
                             If chkCheckTrungLichThi.Checked = False Then
                                 ' This finds candidates of these rooms who sit in another room on
-                                ' the same date, where that exam's span covers the new start. The
+                                ' the same date, where that exam's span overlaps the new span. The
                                 ' rooms being scheduled are left out by NOT IN. A span ends at
                                 ' slot Tu_tiet + So_tiet - 1, so Tu_tiet 2 with So_tiet 3 covers
-                                ' slots 2 to 4. Only the new start time is tested against the
-                                ' other span.
+                                ' slots 2 to 4. The whole new span, from start to end, is tested
+                                ' against the other span.
                                 Dim tableTrungLichThi = ESSConnect.Connect.SelectTable(" SELECT d.Ten_mon, a.Ten_phong, a.Ngay_thi, tg.Gio_bat_dau, l.Ten_lop, c.Ma_sv, c.Ho_ten  FROM TCT_DotThi_Phong a JOIN 
 TCT_DotThi_ThiSinh b ON b.ID_dot_thi_phong = a.ID_dot_thi_phong LEFT JOIN 
 dmGioThi tg ON tg.Tiet = a.Tu_tiet LEFT JOIN 
@@ -128,7 +131,7 @@ dmMonHoc d ON a.ID_mons = d.ID_mon
 WHERE a.ID_dot_thi_phong NOT IN (" & str_ID_dot_thi_phongs & ") AND 
 b.ID_sv IN (SELECT ID_sv FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (" & str_ID_dot_thi_phongs & ")) AND 
 CONVERT(DATE,a.Ngay_thi) = '" & mdlCommon.ConvertDateToStringSql(Ngay_thi) & "' AND 
-CONVERT(INT,tg.Gio_bat_dau_code) <= " & GioBatDau & " AND 
+CONVERT(INT,tg.Gio_bat_dau_code) <= " & GioKetThuc & " AND 
 CONVERT(INT,dg.Gio_ket_thuc_code) >= " & GioBatDau & " ORDER BY d.Ten_mon, a.Ten_phong, a.Ngay_thi, tg.Gio_bat_dau, l.Ten_lop, c.Ma_sv, c.Ho_ten", False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
                                 If tableTrungLichThi.Rows.Count > 0 Then
                                     If MessageBox.Show("Có sinh viên trùng với lịch thi môn " & mdlCommon.GetTableList(tableTrungLichThi, "Ten_mon") & ". Nhấn Yes để xuất chi tiết, nhấn No để thoát.", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
@@ -143,8 +146,8 @@ CONVERT(INT,dg.Gio_ket_thuc_code) >= " & GioBatDau & " ORDER BY d.Ten_mon, a.Ten
                             If chkCheckTrung.Checked = False Then
                                 ' This finds candidates who have a class on the weekday given by
                                 ' ngayInt, whose date range holds the exam date and whose period
-                                ' span covers the new start. It uses the same start and end rule
-                                ' as the exam query, on dmGioHoc.
+                                ' span covers the new start. It tests only the new start against
+                                ' the class span, on dmGioHoc.
                                 Dim tableTrungLich As DataTable = ESSConnect.Connect.SelectTable("SELECT mh.Ten_mon, b.Ten_lop_hp, (d.Thu +2) AS Thu, (d.Tiet +1) AS Tiet, d.Tu_tuan, d.Den_tuan, l.Ten_lop, e.Ma_sv, e.Ho_ten
 FROM STU_DanhSachLopTinChi a JOIN 
 PLAN_LopTinChi_TC b ON b.ID_lop_tc = a.ID_lop_tc JOIN 
@@ -184,7 +187,7 @@ ORDER BY mh.Ten_mon, b.Ten_lop_hp", False, ESSConnect.CacheConnect.CacheExpiryTi
     ''' <summary>
     ''' Saves the slot to the database and the grid. The scope is either the focused room or the
     ''' whole exam group, following chkChoPhepXepLichTheoTungPhong. Exceptions are caught and
-    ''' ignored, so the caller still refreshes the view.
+    ''' shown as a message, and the caller still refreshes the view.
     ''' </summary>
     Private Sub SetTuTiet(row As DataRow, Tiet As Integer, GioBatDau As String, GioKetThuc As String, GioBatDauDisplay As String)
         Try
@@ -215,6 +218,7 @@ ORDER BY mh.Ten_mon, b.Ten_lop_hp", False, ESSConnect.CacheConnect.CacheExpiryTi
             End If
         Catch ex As Exception
 
+            mdlMsg.Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
@@ -241,6 +245,7 @@ ORDER BY mh.Ten_mon, b.Ten_lop_hp", False, ESSConnect.CacheConnect.CacheExpiryTi
             End If
         Catch ex As Exception
 
+            mdlMsg.Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
@@ -261,6 +266,7 @@ ORDER BY mh.Ten_mon, b.Ten_lop_hp", False, ESSConnect.CacheConnect.CacheExpiryTi
                 Next
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
