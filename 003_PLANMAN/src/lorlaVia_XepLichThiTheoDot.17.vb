@@ -17,7 +17,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                 If luDot.Text = "" Then
                     Exit Sub
                 End If
-                Dim objfrmTuyChon As New frmTuyChonInTCT(grcDanhSachPhong.DataSource)
+                Using objfrmTuyChon As New frmTuyChonInTCT(grcDanhSachPhong.DataSource)
                 objfrmTuyChon.ShowDialog()
                 If CBool(objfrmTuyChon.Tag) Then
                     SplashScreenManager.ShowForm(Me, GetType(waitForm), False, False, False)
@@ -129,6 +129,7 @@ ORDER BY a.Ngay_thi, a.Tu_tiet, c.So_phong, a.Ten_lops "
                     Dim objReport As New rptVELVORIA_BangPhanCongCanBoCoiThi_MainReport(dtTestDay, dic)
                     PrintXtraReport(objReport)
                 End If
+                End Using
             End If
         Catch ex As Exception
             Thongbao("Lỗi: " & ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
