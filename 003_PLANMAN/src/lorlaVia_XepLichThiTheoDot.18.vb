@@ -132,7 +132,7 @@ ORDER BY Ngay_thi, Tu_tiet, ID_mons, Ten_phong, Ho_ten ", CLng(luDot.EditValue))
                     For Each dr_div As DataRow In DT_Gio.Rows
                         ' Tu_tiet in DT was shifted up by one in the SQL, so the slot number is
                         ' shifted to match. For example, slot Tiet 0 matches rows with Tu_tiet 1.
-                        Dim dr_res As DataRow() = exp.Select(String.Format("ID_cb = '{0}' AND Tu_tiet = {1}", dr("ID_cb"), dr_div("Tiet") + 1))
+                        Dim dr_res As DataRow() = exp.Select(String.Format("ID_cb = '{0}' AND Tu_tiet = {1} AND ISNULL(Ho_ten, '') = '{2}'", dr("ID_cb"), dr_div("Tiet") + 1, dr("Ho_ten").ToString().Replace("'", "''")))
                         dr("T." & dr_div("Tiet")) = dr_res.Length
                         Tong += dr_res.Length
                     Next
@@ -192,15 +192,15 @@ WHERE a.ID_dot_thi = {0}", CLng(luDot.EditValue))
 
             Dim Tong As Integer = 0
             ' Builds three fixed rows. Row 0 counts every listed student, row 1 only those whose
-            ' Ghi_chu_thi is empty text, and row 2 the distinct exam rooms.
+            ' Ghi_chu_thi is empty or null, and row 2 the distinct exam rooms.
             For i As Integer = 0 To 2
                 Tong = 0
                 Dim Row As DataRow = T.NewRow
                 Select Case i
                     Case 0
-                        Row("Noi_dung_thong_ke") = "Số SV dự thi thực tế"
-                    Case 1
                         Row("Noi_dung_thong_ke") = "Số SV theo danh sách thi"
+                    Case 1
+                        Row("Noi_dung_thong_ke") = "Số SV dự thi thực tế"
                     Case 2
                         Row("Noi_dung_thong_ke") = "Số lượng phòng thi đã tổ chức"
                 End Select
@@ -210,9 +210,9 @@ WHERE a.ID_dot_thi = {0}", CLng(luDot.EditValue))
                         Case 0
                             drs = DT_THI.Select(String.Format("ID_khoa = {0}", dr("ID_khoa")))
                         Case 1
-                            ' A null Ghi_chu_thi does not equal '' in a DataTable filter, so those
-                            ' students are left out of this count.
-                            drs = DT_THI.Select(String.Format("ID_khoa = {0} AND Ghi_chu_thi = ''", dr("ID_khoa")))
+                            ' A student with no exam note sat the exam, as in the exam lists'
+                            ' ISNULL(c.Ghi_chu_thi,'') = '' filter.
+                            drs = DT_THI.Select(String.Format("ID_khoa = {0} AND ISNULL(Ghi_chu_thi, '') = ''", dr("ID_khoa")))
                         Case 2
                             ' Rooms are made distinct per faculty, so a room holding 30 students
                             ' of one faculty counts once.
