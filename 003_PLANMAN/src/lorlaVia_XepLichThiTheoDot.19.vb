@@ -17,7 +17,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
             If luDot.Text = "" Then Exit Sub
             ' The options dialog builds its date, shift and period choices from the rooms
             ' currently bound to the grid.
-            Dim check As New frmTuyChonInTCT(grcDanhSachPhong.DataSource)
+            Using check As New frmTuyChonInTCT(grcDanhSachPhong.DataSource)
             check.ShowDialog()
             ' Tag is an Object. A dialog closed without setting it gives Nothing, which converts
             ' to False, so nothing is printed.
@@ -107,6 +107,7 @@ ORDER BY a.Ngay_thi, a.Tu_tiet, e.Ten_mon, a.Ten_phong"
                 Dim rpt As New rptVELVORIA_BienBanGiamSatLamDeKetThucHocPhan(dt)
                 mdlCommon.PrintXtraReport(rpt)
             End If
+            End Using
         Catch ex As Exception
             Thongbao("Lỗi: " & ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
@@ -128,7 +129,7 @@ ORDER BY a.Ngay_thi, a.Tu_tiet, e.Ten_mon, a.Ten_phong"
             End If
 
             If luDot.Text = "" Then Exit Sub
-            Dim check As New frmTuyChonInTCT(grcDanhSachPhong.DataSource)
+            Using check As New frmTuyChonInTCT(grcDanhSachPhong.DataSource)
             check.ShowDialog()
             If check.Tag Then
                 SplashScreenManager.ShowForm(Me, GetType(waitForm), False, False, False)
@@ -197,6 +198,7 @@ ORDER BY a.Ngay_thi, a.Tu_tiet, e.Ten_mon, a.Ten_phong"
                 Dim rpt As New rptVELVORIA_DanhSachCanBoCoiThiKyTenGiamSat(dt)
                 mdlCommon.PrintXtraReport(rpt)
             End If
+            End Using
         Catch ex As Exception
             Thongbao("Lỗi: " & ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
@@ -216,7 +218,7 @@ ORDER BY a.Ngay_thi, a.Tu_tiet, e.Ten_mon, a.Ten_phong"
             End If
 
             If luDot.Text = "" Then Exit Sub
-            Dim check As New frmTuyChonInTCT(grcDanhSachPhong.DataSource)
+            Using check As New frmTuyChonInTCT(grcDanhSachPhong.DataSource)
             check.ShowDialog()
             If check.Tag Then
                 SplashScreenManager.ShowForm(Me, GetType(waitForm), False, False, False)
@@ -284,6 +286,7 @@ ORDER BY a.Ngay_thi, a.Tu_tiet, e.Ten_mon, a.Ten_phong"
                 Dim rpt As New rptVELVORIA_LichThiKetThucHocPhanPhongMay(dt)
                 mdlCommon.PrintXtraReport(rpt)
             End If
+            End Using
         Catch ex As Exception
             Thongbao("Lỗi: " & ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
