@@ -165,7 +165,7 @@ WHERE a.ID_dot_thi_phong = " & dr("ID_dot_thi_phong"))
                         ' When three or more class sections sit in the same room, the subject name
                         ' replaces the section list. This applies only when gMa_truong is
                         ' PELRINO.
-                        If tbltest.Rows.Count > 2 Then
+                        If tbltest.Rows.Count > 2 AndAlso arrTenMon.Length > 0 Then
                             dr("Ten_lop_hps") = arrTenMon(0)("Ten_mon")
                         End If
                     End If
