@@ -82,7 +82,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                 ' with no candidates still appears with a null So_luong. The inner joins to
                 ' dmGioThi and dmPhongHoc drop rooms with no matching period or room.
                 Dim sSQL As String = "SELECT DISTINCT tdtp.ID_dot_thi_phong, mh.Ky_hieu, mh.Ten_mon, tdtm.So_tin_chi, tdtp.Ten_lops, tdtp.Ten_lop_hps, " & vbCrLf &
-                                     "CASE WHEN DATEPART(WEEKDAY, tdtp.Ngay_thi) = 1 Then N'CN' ELSE DATEPART(WEEKDAY, tdtp.Ngay_thi) END AS Thu, tdtp.Ngay_thi, tdtp.Tu_tiet, " & vbCrLf &
+                                     "CASE WHEN DATEPART(WEEKDAY, tdtp.Ngay_thi) = 1 Then N'CN' ELSE CAST(DATEPART(WEEKDAY, tdtp.Ngay_thi) AS NVARCHAR(2)) END AS Thu, tdtp.Ngay_thi, tdtp.Tu_tiet, " & vbCrLf &
                                      "x.So_luong, tgt.Gio_bat_dau, ph.So_phong, tdtm.So_phut_thi, gv1.Ho_ten AS Ho_ten_cb1, gv2.Ho_ten AS Ho_ten_cb2 " & vbCrLf &
                                      "FROM TCT_DotThi_Phong tdtp JOIN " & vbCrLf &
                                      "TCT_DotThi_Mon tdtm ON tdtp.ID_dot_thi = tdtm.ID_dot_thi AND tdtp.ID_mons = tdtm.ID_mon AND tdtp.[Group] = tdtm.[Group] AND tdtp.ID_thanh_phan_thi = tdtm.ID_thanh_phan_thi JOIN " & vbCrLf &
