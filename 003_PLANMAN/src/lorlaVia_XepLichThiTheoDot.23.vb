@@ -75,7 +75,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                                                   "    SELECT ID_mon, So_tin_chi FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & luDot.EditValue & vbNewLine +
                                                   "    GROUP BY ID_mon, So_tin_chi " + vbNewLine +
                                                   ") x GROUP BY ID_mon " + vbNewLine +
-                                                  "HAVING COUNT(ID_mon) > 1", False, CacheConnect.CacheExpiryTime.FiveMinutes)
+                                                  "HAVING COUNT(ID_mon) > 1", False, CacheConnect.CacheExpiryTime.NoCache)
                 Dim nRow As DataRow
                 For i = 0 To tb.Rows.Count - 1
                     nRow = tb.Rows(i)
@@ -89,7 +89,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                             " ) " + vbNewLine +
                             " WHERE ID_dot_thi = " & luDot.EditValue & " AND ID_mon = " & nRow("ID_mon"))
                 Next
-                Dim tbMons As DataTable = Connect.SelectTable(" SELECT DISTINCT ID_mon, So_tin_chi FROM TCT_DotThi_Mon WHERE ID_dot_thi =" & luDot.EditValue, False, CacheConnect.CacheExpiryTime.FiveMinutes)
+                Dim tbMons As DataTable = Connect.SelectTable(" SELECT DISTINCT ID_mon, So_tin_chi FROM TCT_DotThi_Mon WHERE ID_dot_thi =" & luDot.EditValue, False, CacheConnect.CacheExpiryTime.NoCache)
                 For j = 0 To tbMons.Rows.Count - 1
                     SplashScreenManager.Default.SetWaitFormDescription("Chuẩn hóa môn: " & (j + 1) & " / " & tbMons.Rows.Count)
                     Dim dr As DataRow = tbMons.Rows(j)
@@ -111,6 +111,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                                 ") " + vbNewLine +
                                 "WHERE ID_mon = " & dr("ID_mon") & " AND ID_dot_thi = " & luDot.EditValue & " AND So_tin_chi = " & CInt(dr("So_tin_chi")))
                     Catch ex As Exception
+                        Throw
                     End Try
                 Next
 
