@@ -125,7 +125,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                         Return
                     End If
                     Dim ID_dot_thi_phong = CType(grvDanhSachPhong.GetFocusedDataRow()("ID_dot_thi_phong"), Integer)
-                    Connect.Execute("UPDATE TCT_DotThi_Phong SET ID_cb_giam_sat_thi = '' WHERE ID_dot_thi_phong = " & ID_dot_thi_phong)
+                    Connect.Execute("UPDATE TCT_DotThi_Phong SET ID_cb_giam_sat_thi = NULL WHERE ID_dot_thi_phong = " & ID_dot_thi_phong)
                     grvDanhSachPhong.SetRowCellValue(grvDanhSachPhong.FocusedRowHandle, "ID_cb_giam_sat_thi", "")
                     grvDanhSachPhong.SetRowCellValue(grvDanhSachPhong.FocusedRowHandle, "Giao_vien_giam_sat_thi", String.Empty)
                 End If
@@ -135,7 +135,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -275,9 +275,9 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
         ' Only 36-character IDs, the length of a hyphenated GUID in text form, are checked; any
         ' other length, such as a cleared cell, counts as free.
         If ID_cb.Length <> 36 Then Return False
-        ' This returns before the exam-schedule check too, so with no teaching events loaded no
-        ' conflict of either kind is reported.
-        If mSuKien.Rows.Count = 0 Then Return False
+        ' With no teaching events loaded, this returns early only when the exam-schedule check is
+        ' turned off.
+        If mSuKien.Rows.Count = 0 AndAlso chkCheckTrungLichThi.Checked Then Return False
         Dim Thu As Integer = (mdlCommon.ConvertDateToInteger(Ngay))
         'KIỂM TRA LỊCH DẠY
         If chkCheckTrung.Checked = False Then
@@ -307,7 +307,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
     ''' </summary>
     Private Function CheckTrungGiaoVien2(ID_cb As String, Ngay As Date, Gio_bat_dau As Integer, Gio_ket_thuc As Integer, ID_dot_thi_phong As Integer) As Boolean
         If ID_cb.Length <> 36 Then Return False
-        If mSuKien.Rows.Count = 0 Then Return False
+        If mSuKien.Rows.Count = 0 AndAlso chkCheckTrungLichThi.Checked Then Return False
         Dim Thu As Integer = (mdlCommon.ConvertDateToInteger(Ngay))
         'KIỂM TRA LỊCH DẠY
 
