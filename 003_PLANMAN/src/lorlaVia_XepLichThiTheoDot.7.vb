@@ -37,8 +37,6 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
     Private Function CheckTrungPhong(ID_phong As Integer, Ngay As Date, Gio_bat_dau As Integer, Gio_ket_thuc As Integer, ID_dot_thi_phong As Integer) As Boolean
         If ID_phong = 0 Then Return False
 
-        If mSuKien.Rows.Count = 0 Then Return False
-
         Dim s_thu = ConvertDateToInteger(Ngay)
 
         Dim v_Kiem_tra_lich_ca_nhan As Boolean = True
@@ -49,7 +47,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
 
         If dtrowLICHCANHANKHI_BINH_THUONG.Length > 0 Then Return True
 
-        If chkCheckTrung.Checked = False Then
+        If chkCheckTrung.Checked = False AndAlso mSuKien.Rows.Count > 0 Then
             ' Events also have to fall on the same weekday value, which is compared with Thu.
             _SukienIdPhong = mSuKien.Select(" #" + Ngay.ToString("yyyy/MM/dd") + "# >= Tu_ngay And #" + Ngay.ToString("yyyy/MM/dd") + "# <= Den_ngay And Thu = " & s_thu & " And ID_phong = " & ID_phong & " And " & Gio_ket_thuc & " >= Convert(Gio_bat_dau_code, 'System.Int32') AND " & Gio_bat_dau & " <= Convert(Gio_ket_thuc_code, 'System.Int32')")
 
@@ -195,7 +193,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
             colTanSuat.Visible = chkLocGiaoVienDuKien.Checked
             grcGiaoVien.DataSource = dt
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -216,7 +214,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
 
             grcPhongHoc.DataSource = dt
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
 
