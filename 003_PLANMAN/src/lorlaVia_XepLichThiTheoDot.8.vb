@@ -124,6 +124,8 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                     ' given up with a reason. Redraws caused by excluded Saturdays or Sundays do
                     ' not add to kd.
                     Dim kd As Integer = 0
+                    ' With no allowed weekday in the period the group is given up at once.
+                    If Not CoNgayDuocXep(mListDate) Then kd = 10
 ' Each redraw picks both a new date and a new start period.
 NHUtdCTusBkCa108:
 
@@ -135,13 +137,13 @@ NHUtdCTusBkCa108:
                     If chkChoPhepXepT7.Checked = False Then
                         ' DayOfWeek.ToString gives the English enum name whatever the UI culture,
                         ' so the comparison does not depend on locale.
-                        If randDate.DayOfWeek.ToString.ToLower.Equals("saturday") = True Then
+                        If randDate.DayOfWeek.ToString.ToLower.Equals("saturday") = True And kd < 10 Then
                             GoTo NHUtdCTusBkCa108
                         End If
                     End If
 
                     If chkChoPhepXepCN.Checked = False Then
-                        If randDate.DayOfWeek.ToString.ToLower.Equals("sunday") = True Then
+                        If randDate.DayOfWeek.ToString.ToLower.Equals("sunday") = True And kd < 10 Then
                             GoTo NHUtdCTusBkCa108
                         End If
                     End If
@@ -170,19 +172,19 @@ NHUtdCTusBkCa108:
                             For Each item In rNgaythiChuadexep
                                 'Tìm kiếm số sinh viên đã thi tại ngày thi và tiếp có thể xếp vào được bao nhiêu sinh viên
                                 'Lấy được số sinh viên có thể xếp vào tại ngày thi này
-                                If Not String.IsNullOrEmpty(item("Pham_vi_mon")) Then
+                                If Not String.IsNullOrEmpty(item("Pham_vi_mon").ToString) Then
                                     If item("Pham_vi_mon").ToString.Split(",").Contains(rMonThi("ID_mons")) And
                                        item("ID_thanh_phan_thi") = rMonThi("ID_thanh_phan_thi") And
                                        item("Group") = rMonThi("Group") Then
 
-                                        ' A clash is counted when the new end (start + So_tiet)
-                                        ' lies between the existing start and the existing end.
+                                        ' A clash is counted when the new span (start to start +
+                                        ' So_tiet) and the existing span share a period.
                                         ' Example: existing Tu_tiet 3, So_tiet 3 spans 3..6. A new
                                         ' start of 1 with So_tiet 3 ends at 4, so it clashes. A
-                                        ' new start of 5 ends at 8, beyond 6, so it is not
-                                        ' counted.
+                                        ' new start of 5 begins inside 3..6, so it clashes too; one of 6,
+                                        ' where the existing span ends, does not.
                                         If item("Tu_tiet") <= mRandTiet + rMonThi("So_tiet") And
-                                           mRandTiet + rMonThi("So_tiet") <= item("Tu_tiet") + item("So_tiet") Then
+                                           mRandTiet < item("Tu_tiet") + item("So_tiet") Then
                                             kd += 1
                                             GoTo NHUtdCTusBkCa108
                                         End If
@@ -411,7 +413,7 @@ NhuTDanhYeuTh116: 'nhảy đến đây và chọn phòng lại
                                 End If
 
                                 'Kiểm tra phòng so với đang xếp
-                                Dim m_daxep As DataRow() = mDanhSachMonThi.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# = Ngay_thi AND ID_phong = " & rDangXepIDPhong & " AND " & rDanhsachMonThi("Tu_tiet") & " >= Tu_tiet AND " & rDanhsachMonThi("Tu_tiet") & " <= (Tu_tiet + So_tiet)")
+                                Dim m_daxep As DataRow() = mDanhSachMonThi.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# = Ngay_thi AND ID_phong = " & rDangXepIDPhong & " AND " & (CInt(rDanhsachMonThi("Tu_tiet")) + CInt(Val(rDanhsachMonThi("So_tiet").ToString))) & " > Tu_tiet AND " & rDanhsachMonThi("Tu_tiet") & " <= (Tu_tiet + So_tiet)")
                                 If m_daxep.Length > 0 Then
                                     'Xóa phòng xếp vào rồi không xếp nữa, ko lưu lại bởi vì đó ko phải là phòng phù hợp
                                     mDanhSachPhongPhuHop.RemoveAt(f)
@@ -552,16 +554,16 @@ nhayTimGiaoVien1602CheckRandom:
                         End If
 
 ' This is also reached after a planned teacher was assigned above. When
-' chkChoPhepTimGiaoVienKhacNgoaiDuKien is ticked, the block below runs anyway, and its pick
-' replaces ID_cb_coi_thi1.
+' chkChoPhepTimGiaoVienKhacNgoaiDuKien is ticked, the block below runs only while
+' ID_cb_coi_thi1 is still empty.
 nhayChanKhonggvKhongTim1:
 
 
                         'Chọn giáo viên 1 trong danh sách dự kiến hoặc ngoại lệ
-                        If chkChoPhepTimGiaoVienKhacNgoaiDuKien.Checked = True Then
-                            ' Clears every reason collected so far for this row, including room
+                        If chkChoPhepTimGiaoVienKhacNgoaiDuKien.Checked = True AndAlso String.IsNullOrEmpty(rDanhsachMonThi("ID_cb_coi_thi1").ToString) Then
+                            ' Removes the planned-list reason for invigilator 1, keeping other
                             ' reasons, before the fallback search adds its own.
-                            rDanhsachMonThi("Ly_do") = ""
+                            rDanhsachMonThi("Ly_do") = rDanhsachMonThi("Ly_do").ToString.Replace("-Không tìm được giáo viên 1 trong danh sách dự kiến", "")
 
                             'Lấy mã bộ môn phù hợp
                             Dim idBoMon As Integer = 0
@@ -771,14 +773,14 @@ NhayTimGiaoVien2602CheckRandom:
 
                     End If
 
-' This is reached after a successful planned pick too. When the fallback is ticked, its result
-' replaces ID_cb_coi_thi2. Unlike invigilator 1, Ly_do is not cleared here.
+' This is reached after a successful planned pick too. When the fallback is ticked, it runs
+' only while ID_cb_coi_thi2 is still empty. Unlike invigilator 1, Ly_do is not changed here.
 canCruchokchongvTC:
 
 
 
                     '===================================== 
-                    If chkChoPhepTimGiaoVienKhacNgoaiDuKien.Checked = True Then
+                    If chkChoPhepTimGiaoVienKhacNgoaiDuKien.Checked = True AndAlso String.IsNullOrEmpty(rDanhsachMonThi("ID_cb_coi_thi2").ToString) Then
 
 
                         Dim idBoMon As Integer = 0
@@ -908,4 +910,12 @@ NhayTimGV2KhongCanQuanTam:
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
         End Try
     End Sub
+
+    Private Function CoNgayDuocXep(lst As System.Collections.IEnumerable) As Boolean
+        For Each o As Object In lst
+            Dim d As DateTime = CDate(o)
+            If (chkChoPhepXepT7.Checked OrElse d.DayOfWeek <> DayOfWeek.Saturday) AndAlso (chkChoPhepXepCN.Checked OrElse d.DayOfWeek <> DayOfWeek.Sunday) Then Return True
+        Next
+        Return False
+    End Function
 End Class
