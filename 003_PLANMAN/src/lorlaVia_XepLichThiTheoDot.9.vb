@@ -136,6 +136,8 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                 Process.Start(dlg.FileName)
             End If
         Catch ex As Exception
+            SplashScreenManager.CloseForm(False)
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
             SplashScreenManager.CloseForm(False)
         End Try
@@ -288,6 +290,8 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                 ' Exit Sub still runs the Finally block, which closes the wait form.
                 Exit Sub
             End If
+            Dim soLoi As Integer = 0
+            Dim loiCuoi As String = ""
             For i As Integer = 0 To dtPhong.Rows.Count - 1
                 SplashScreenManager.Default.SetWaitFormDescription($"Tiến độ: {i + 1} / {dtPhong.Rows.Count}")
                 Try
@@ -313,11 +317,16 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                         " " &
                         $" UPDATE TCT_DotThi_Phong SET ID_cb_coi_thi1 = @ID_cb WHERE ID_dot_thi_phong = {dtPhong.Rows(i)("ID_dot_thi_phong")}")
                 Catch ex As Exception
-
+                    soLoi += 1
+                    loiCuoi = ex.Message
                 End Try
             Next
             ' The grid is not reloaded here, so changes show only after a manual reload.
-            Thongbao("Thành công. Hãy tải lại dữ liệu để kiếm tra thay đổi", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            If soLoi > 0 Then
+                Thongbao($"Có {soLoi} / {dtPhong.Rows.Count} phòng cập nhật không thành công: {loiCuoi}. Hãy tải lại dữ liệu để kiếm tra thay đổi", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Else
+                Thongbao("Thành công. Hãy tải lại dữ liệu để kiếm tra thay đổi", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
