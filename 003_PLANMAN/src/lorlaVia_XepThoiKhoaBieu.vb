@@ -3,7 +3,7 @@ Public Class lorlaVia_XepThoiKhoaBieu
     Dim Loader As Boolean = False
     Dim mSave As Boolean = False
     Dim dndMouseDownRow, dndMouseDownCol As Integer
-    Dim mThu, mTiet, mCa_hoc, mSo_tiet, idx_lop As Integer
+    Dim mThu As Integer = -1, mTiet As Integer = -1, mCa_hoc As Integer = -1, mSo_tiet, idx_lop As Integer
     Dim ID_lop_tc As Integer = 0
     Dim ID_mon_tc As Integer = 0
     Dim ID As Integer = 0
@@ -69,9 +69,9 @@ Public Class lorlaVia_XepThoiKhoaBieu
         ' Loader is set after the first display, so the combo changes during setup do not trigger
         ' a reload. It is set before the SelectedValue assignment, so that assignment does reload.
         Loader = True
-        ' A user with ID_Bomon has the faculty combo preset to it and locked.
+        ' A user with ID_Bomon has the faculty combo preset to the user's faculty and locked.
         If gobjUser.ID_Bomon > 0 Then
-            cmbID_khoa.SelectedValue = gobjUser.ID_Bomon
+            cmbID_khoa.SelectedValue = gobjUser.ID_khoa
             cmbID_khoa.Enabled = False
         End If
     End Sub
@@ -345,7 +345,7 @@ Public Class lorlaVia_XepThoiKhoaBieu
 
         ' Drop is True only when the drag began in fgLopTC's MouseMove, so drags from elsewhere
         ' are ignored. Row 0 is the zero-height fixed row.
-        If hti.Row > 0 And Drop Then
+        If hti.Row > 0 And hti.Column > 0 And Drop Then
             Drop = False
             Dim n As Integer
             Dim dv As DataView = CType(fg.DataSource, System.Data.DataView)
@@ -385,7 +385,7 @@ Public Class lorlaVia_XepThoiKhoaBieu
                     ' An empty or "0" ID_CB means no lecturer is assigned to the event, so the
                     ' clash check is skipped.
                     If fgLopTC.GetData(fgLopTC.RowSel, "ID_CB").ToString.Trim <> "0" Then
-                        SQL = "SELECT Tiet,So_tiet,Thu FROM PLAN_SuKiensTinChi_TC a INNER JOIN PLAN_LopTinChi_TC b ON a.ID_lop_tc=b.ID_lop_tc  INNER JOIN PLAN_MonTinChi_TC c ON b.ID_mon_tc=c.ID_mon_tc WHERE Ky_dang_ky=" & plan.Ky_dang_ky & " AND Thu=" & Thu & " AND a.ID_cb=" & fgLopTC.GetData(fgLopTC.RowSel, "ID_CB")
+                        SQL = "SELECT Tiet,So_tiet,Thu FROM PLAN_SuKiensTinChi_TC a INNER JOIN PLAN_LopTinChi_TC b ON a.ID_lop_tc=b.ID_lop_tc  INNER JOIN PLAN_MonTinChi_TC c ON b.ID_mon_tc=c.ID_mon_tc WHERE Ky_dang_ky=" & plan.Ky_dang_ky & " AND Thu=" & Thu & " AND a.ID_cb=" & fgLopTC.GetData(fgLopTC.RowSel, "ID_CB") & " AND a.ID<>" & ID
                         Dim dtcheck As DataTable = clsDM.LoadDanhMuc(SQL)
                         For j As Integer = 0 To dtcheck.Rows.Count - 1
                             ' Both ranges are compared as 1-based periods, and any shared period
@@ -405,11 +405,12 @@ Public Class lorlaVia_XepThoiKhoaBieu
 
                 ' The row is written first, then the cached event with the same Identity is
                 ' updated, so plan.ds_sukiens agrees with the database before the grid is rebuilt.
-                SQL = "Update PLAN_SuKiensTinChi_TC Set Thu=" & Thu & ",Tiet=" & Tiet & ",Ca_hoc=" & Ca_hoc & " WHERE ID=" & ID
+                SQL = "Update PLAN_SuKiensTinChi_TC Set Thu=" & Thu & ",Tiet=" & Tiet & ",Ca_hoc=" & Ca_hoc & ",Da_xep_lich=1 WHERE ID=" & ID
                 clsDM.Execute(SQL)
                 plan.ds_sukiens.get_Sukien(Identity).Thu = Thu
                 plan.ds_sukiens.get_Sukien(Identity).Tiet = Tiet
                 plan.ds_sukiens.get_Sukien(Identity).Ca_hoc = Ca_hoc
+                plan.ds_sukiens.get_Sukien(Identity).Da_xep_lich = True
                 Call HienThi_TheoKhoa()
             End If
         End If
@@ -483,7 +484,7 @@ Public Class lorlaVia_XepThoiKhoaBieu
                 End If
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -499,7 +500,7 @@ Public Class lorlaVia_XepThoiKhoaBieu
 
     Private Sub cmdGanGV_Click(sender As Object, e As EventArgs) Handles cmdGanGV.Click
         Try
-            SQL = "SELECT * FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=19"
+            SQL = "SELECT * FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=" & plan.Ky_dang_ky & " AND NOT EXISTS (SELECT 1 FROM PLAN_PhamViDangKy_TC p WHERE p.ID_mon_tc=PLAN_MonTinChi_TC.ID_mon_tc)"
             Dim dt As DataTable = clsDM.LoadDanhMuc(SQL)
             For i As Integer = 0 To dt.Rows.Count - 1
                 SQL = "INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc) VALUES (" & dt.Rows(i).Item("ID_mon_tc") & ")"
