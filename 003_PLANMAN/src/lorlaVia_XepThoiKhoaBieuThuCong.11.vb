@@ -13,8 +13,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             If IsNumeric(luID_co_so.EditValue) Then
                 mID_co_so = luID_co_so.EditValue
             End If
-            ' Only the campus is passed here. The other filters are sent as 0 even if set.
-            FillLockUpEditLopTKB(luLop, 0, 0, 0, 0, mID_co_so, Hoc_ky, Nam_hoc)
+            ' The campus is passed together with the other filters already chosen.
+            FillLockUpEditLopTKB(luLop, mID_he, mID_khoa, mKhoa_hoc, mID_chuyen_nganh, mID_co_so, Hoc_ky, Nam_hoc)
             LoadLopTinChi()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -395,25 +395,25 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                     Dim strTuanCat As String = InputBox("Nhập tuần muốn ngắt", "Nhập")
                     If IsNumeric(strTuanCat) Then
                         Dim tuanCat As Integer = CInt(strTuanCat)
-                        ' The cut week may be any week from the start to the end inclusive.
-                        If tuanCat < iTu_tuan OrElse tuanCat > iDen_tuan Then
-                            Thongbao("Tuần nhập phải lớn hơn hoặc bằng tuần bắt đầu và nhỏ hơn hoặc bằng tuần kết thúc", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                        ' The cut week may be any week from the start up to, but not including, the end.
+                        If tuanCat < iTu_tuan OrElse tuanCat >= iDen_tuan Then
+                            Thongbao("Tuần nhập phải lớn hơn hoặc bằng tuần bắt đầu và nhỏ hơn tuần kết thúc", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                         Else
                             ' The session edited here is looked up by mID, not by the focused row.
                             ' It is shortened and saved before the second part is inserted. If the
-                            ' insert throws, the exception is swallowed with no message and the
+                            ' insert throws, the error message is shown and the
                             ' shortened original stays saved.
                             Dim mdlTimKiem As Su_kienModel = mListSuKien.Where(Function(x) x.ID = mID).FirstOrDefault
                             mdlTimKiem.Den_tuan = tuanCat
                             mdlTimKiem.Den_tuan_trong_dot = tuanCat
                             mbllThoiKhoaBieu.bllSuKienTinChi.Update(mdlTimKiem, mNam_hoc)
                             mbllThoiKhoaBieu.bllSuKienTinChi.ConvertToTuanInDB(mdlTimKiem)
-                            Dim listAll As List(Of Su_kienModel) = mListSuKien.Where(Function(x) x.ID = mID).ToList
+                            Dim listAll As List(Of Su_kienModel) = mListSuKien.Where(Function(x) x.ID_lop_tc = mdlTimKiem.ID_lop_tc).ToList
                             ' The copy carries over day, period, room, teacher and campus. The
                             ' assignments below set those same values again explicitly.
                             Dim updateObj As Su_kienModel = mdlTimKiem.Copy
                             ' The new session number is one more than the count of sessions in
-                            ' mListSuKien with the same ID as mID.
+                            ' mListSuKien for the same class as the original.
                             updateObj.Buoi_so = listAll.Count + 1
                             updateObj.Thu = mdlTimKiem.Thu
                             updateObj.Tiet = mdlTimKiem.Tiet
@@ -450,6 +450,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
