@@ -159,6 +159,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 End If
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             ' This always runs, including after the permission and missing-column exits.
             SplashScreenManager.CloseForm(False)
