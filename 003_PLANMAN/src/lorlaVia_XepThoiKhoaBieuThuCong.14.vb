@@ -213,7 +213,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 
 
         Catch ex As Exception
-
+            SplashScreenManager.CloseForm(False)
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             SplashScreenManager.CloseForm(False)
             ' LoadData runs in Finally, so the screen refreshes even if rebuilding the BLL throws.
@@ -257,6 +258,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 SetColInGridView()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 #End Region
