@@ -167,7 +167,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                     End If
 
                     For Each c As ESS.Bussines.Su_kienModel In lstmon
-                        If Not lstSuKienOK.Contains(c) Then
+                        If Not lstSuKienOK.Contains(c) AndAlso Not lstSuKien.Contains(c) Then
                             lstSuKienOK.Add(c)
                         End If
                     Next
@@ -333,7 +333,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 
     Private Sub luID_cb_EditValueChanged(sender As Object, e As EventArgs) Handles luID_cb.EditValueChanged
         ' Only a value in GUID form reloads the teacher schedule.
-        If mdlCommon.IsGuid(luID_cb.EditValue.ToString) Then
+        If Not IsNothing(luID_cb.EditValue) AndAlso mdlCommon.IsGuid(luID_cb.EditValue.ToString) Then
             LoadLichGiaoVien(0, luID_cb.EditValue)
         End If
     End Sub
