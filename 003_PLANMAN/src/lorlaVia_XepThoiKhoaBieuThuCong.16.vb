@@ -255,16 +255,20 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 ' crdSuKien_CellValueChanged. It must stay paired with the AddHandler further
                 ' down.
                 RemoveHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
-                Dim lue As LookUpEdit = DirectCast(sender, LookUpEdit)
-                sk.Loai_tiet = lue.EditValue
-                mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(sk, mNam_hoc)
-                grvSuKien.SetRowCellValue(grvSuKien.FocusedRowHandle, "Loai_tiet", lue.EditValue)
+                Try
+                    Dim lue As LookUpEdit = DirectCast(sender, LookUpEdit)
+                    sk.Loai_tiet = lue.EditValue
+                    mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(sk, mNam_hoc)
+                    grvSuKien.SetRowCellValue(grvSuKien.FocusedRowHandle, "Loai_tiet", lue.EditValue)
 
-                sk_old.Mo_ta_thay_doi = "Thay đổi loại tiết"
-                mListSuKienThayDoi.Add(sk_old)
-                AddHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
+                    sk_old.Mo_ta_thay_doi = "Thay đổi loại tiết"
+                    mListSuKienThayDoi.Add(sk_old)
+                Finally
+                    AddHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
+                End Try
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -288,16 +292,20 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 ' crdSuKien_CellValueChanged. It must stay paired with the AddHandler further
                 ' down.
                 RemoveHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
-                Dim lue As LookUpEdit = DirectCast(sender, LookUpEdit)
-                sk.ID_loai_doi_tuong = lue.EditValue
-                mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(sk, mNam_hoc)
-                grvSuKien.SetRowCellValue(grvSuKien.FocusedRowHandle, "ID_loai_doi_tuong", lue.EditValue)
+                Try
+                    Dim lue As LookUpEdit = DirectCast(sender, LookUpEdit)
+                    sk.ID_loai_doi_tuong = lue.EditValue
+                    mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(sk, mNam_hoc)
+                    grvSuKien.SetRowCellValue(grvSuKien.FocusedRowHandle, "ID_loai_doi_tuong", lue.EditValue)
 
-                sk_old.Mo_ta_thay_doi = "Thay đổi loại giảng dạy"
-                mListSuKienThayDoi.Add(sk_old)
-                AddHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
+                    sk_old.Mo_ta_thay_doi = "Thay đổi loại giảng dạy"
+                    mListSuKienThayDoi.Add(sk_old)
+                Finally
+                    AddHandler grvSuKien.CellValueChanged, AddressOf crdSuKien_CellValueChanged
+                End Try
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
