@@ -168,9 +168,10 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 
             grvTKB.RowHeight = CInt(spEditHight.Value)
         Catch ex As Exception
-
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+            XtraMessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            ' Close the wait form even when loading fails, since Catch swallows the error.
+            ' Close the wait form even when loading fails.
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
 
         End Try
@@ -296,7 +297,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             End If
 
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message, "Lỗi", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
