@@ -76,10 +76,10 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
         dtSuKien.Columns.Add("Tong_tiet", GetType(Integer))
         For Each lopTC In mListLopTinChi
 
+            If IsNothing(lopTC) Then Continue For
             If lopTC.ID_lop_tc = 39229 Then
                 lopTC.ID_lop_tc = 39229
             End If
-            If IsNothing(lopTC) Then Continue For
             ' A non-numeric lookup value means no campus is picked, so classes from every campus
             ' are kept.
             If IsNumeric(luID_co_so_tc.EditValue) Then
