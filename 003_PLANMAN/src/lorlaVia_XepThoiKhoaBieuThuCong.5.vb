@@ -86,11 +86,11 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 ' its own span must be drawn at its real length.
                 itemSuKien.So_tiet = so_tiet_cu
                 Dim listSuKienBuoi As New List(Of Su_kienModel)
-                ' When this toggle is on, the list covers every session in mListSuKien that passes
-                ' TonTaiTrongGiaiDoan against the chosen session's dates, whatever its class. When
+                ' When this toggle is on, the list covers sessions of the same class in mListSuKien
+                ' that pass TonTaiTrongGiaiDoan against the chosen session's dates. When
                 ' it is off, only sessions of the same class are listed, with no date filter.
                 If tsLocLichHienThiSuKienLopTinChiTheoGiaiDoanSuKien.Checked Then
-                    listSuKienBuoi = (From x In mListSuKien Where TonTaiTrongGiaiDoan(x.Tu_ngay, x.Den_ngay, tu_ngay, den_ngay) Order By x.Buoi_so).ToList
+                    listSuKienBuoi = (From x In mListSuKien Where x.ID_lop_tc = mID_lop_tc AndAlso TonTaiTrongGiaiDoan(x.Tu_ngay, x.Den_ngay, tu_ngay, den_ngay) Order By x.Buoi_so).ToList
                 Else
                     listSuKienBuoi = (From x In mListSuKien Where x.ID_lop_tc = mID_lop_tc Order By x.Buoi_so).ToList
                 End If
