@@ -202,7 +202,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                     Dim drMon() As DataRow = mdtMon.Select("ID_mon='" & iID_mon & "'")
                     If drMon.Length > 0 Then
                         ' -1 is passed when the subject's ID_bm is missing, non-numeric or 0.
-                        IDMonGiang = IIf(IsNumeric(drMon(0)("ID_bm")), IIf(drMon(0)("ID_bm") = 0, -1, drMon(0)("ID_bm")), -1)
+                        IDMonGiang = If(IsNumeric(drMon(0)("ID_bm")), If(CInt(drMon(0)("ID_bm")) = 0, -1, CInt(drMon(0)("ID_bm"))), -1)
                     End If
                 End If
 
@@ -214,12 +214,14 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             End If
 
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
     Private Sub LoadLichPhongHoc(ByVal Tuan_thu As Integer, ByVal ID_phong As Integer)
         ' The wait form stays open for the whole load and is closed at the end.
         SplashScreenManager.ShowForm(Me, GetType(waitForm), True, True, False)
+        Try
         SplashScreenManager.Default.SetWaitFormDescription("Đang khởi tạo dữ liệu...")
         If TabPanePhong.SelectedPage.Name.ToString.ToLower = "tabLichBan1Phong".ToLower Then
             grcLichBanCua1Phong.DataSource = Nothing
@@ -242,7 +244,9 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             grvPhongHoc.BestFitColumns()
 
         End If
-        SplashScreenManager.CloseForm(False)
+        Finally
+            SplashScreenManager.CloseForm(False)
+        End Try
     End Sub
 
     Private Sub formatgridviewphong()
@@ -440,9 +444,9 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
         Dim TuNgay As DateTime = GetTuNgay(Tu_nam, Tu_tuan)
         Dim DenNgay As DateTime = GetDenNgay(Den_nam, Den_tuan)
 
-        If IsNothing(TuNgay) Then Return False
-        If IsNothing(DenNgay) Then Return False
-        Dim listsu_kien As List(Of Su_kienModel) = mListSuKien.Where(Function(x) x.ID <> sk.ID And x.ID_cb = sk.ID_cb And x.isMonChung = False And x.isTrung = False And (x.Thu = thu And (x.Tiet <= tiet And tiet <= x.Tiet + x.So_tiet - 1) Or (tiet <= x.Tiet And x.Tiet <= tiet + 3) And (x.Tu_ngay <= DenNgay And x.Den_ngay >= TuNgay))).ToList()
+        If TuNgay = DateTime.MinValue Then Return False
+        If DenNgay = DateTime.MinValue Then Return False
+        Dim listsu_kien As List(Of Su_kienModel) = mListSuKien.Where(Function(x) x.ID <> sk.ID And x.ID_cb = sk.ID_cb And x.isMonChung = False And x.isTrung = False And (x.Thu = thu And ((x.Tiet <= tiet And tiet <= x.Tiet + x.So_tiet - 1) Or (tiet <= x.Tiet And x.Tiet <= tiet + 3)) And (x.Tu_ngay <= DenNgay And x.Den_ngay >= TuNgay))).ToList()
 
 
         If listsu_kien.Count > 0 Then Return True
