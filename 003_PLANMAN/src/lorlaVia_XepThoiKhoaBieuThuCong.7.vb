@@ -43,13 +43,13 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             Return False
         End If
 
-        ' Counts as a clash only when another event has the same event type, teacher, room, day
+        ' Counts as a clash only when another event has the same event type, room, day
         ' and period, and its dates overlap this range. The three date tests together cover every
         ' overlap, and touching end dates count. For example, 10–20 against 15–30 matches the
         ' first test.
         Dim lSK = (From p In mListSuKien
                    Where p.IDLoaiSK = sk.IDLoaiSK _
-                   And p.ID_cb = sk.ID_cb And p.ID_phong = sk.ID_phong _
+                   And p.ID_phong = sk.ID_phong _
                    And p.Thu = thu And p.Tiet = tiet _
                    And ((Tu_ngay <= p.Tu_ngay And Den_ngay >= p.Tu_ngay) Or (Tu_ngay >= p.Tu_ngay And Den_ngay <= p.Den_ngay) Or (Tu_ngay <= p.Den_ngay And Den_ngay >= p.Den_ngay))
                    ).ToList
@@ -158,25 +158,30 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             End If
 
             ' The change handlers are detached so that filling both lookups in code does not
-            ' trigger their reload logic. They are reattached once the schedules are loaded.
+            ' trigger their reload logic. They are reattached after the schedules are loaded,
+            ' even when loading fails.
             RemoveHandler luID_phong.EditValueChanged, AddressOf luID_phong_EditValueChanged
             RemoveHandler luID_cb.EditValueChanged, AddressOf luID_cb_EditValueChanged
+            Try
+                luID_phong.EditValue = ID_phong
+                luID_cb.EditValue = ID_cb
+                LoadLichPhongHoc(0, ID_phong)
+                LoadLichGiaoVien(0, ID_cb)
 
-            luID_phong.EditValue = ID_phong
-            luID_cb.EditValue = ID_cb
-            LoadLichPhongHoc(0, ID_phong)
-            LoadLichGiaoVien(0, ID_cb)
-
-            LoadLich()
-
-            AddHandler luID_phong.EditValueChanged, AddressOf luID_phong_EditValueChanged
-            AddHandler luID_cb.EditValueChanged, AddressOf luID_cb_EditValueChanged
+                LoadLich()
+            Finally
+                AddHandler luID_phong.EditValueChanged, AddressOf luID_phong_EditValueChanged
+                AddHandler luID_cb.EditValueChanged, AddressOf luID_cb_EditValueChanged
+            End Try
 
             PinnedFocusCell()
 
         Catch ex As Exception
             ' When loading fails, the timetable is emptied rather than left half filled.
             grcTKB.DataSource = Nothing
+            selectedRowID = -1 : mID = -1 : mID_lop_tc = -1
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         Finally
             ' The wait form is closed in Finally, so it closes on both success and failure.
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
