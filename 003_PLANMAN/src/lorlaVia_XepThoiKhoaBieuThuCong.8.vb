@@ -41,6 +41,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                         Return
                     End If
                     Dim hi As GridHitInfo = grvTKB.CalcHitInfo(CType(grcDanhSach, Control).PointToClient(New Point(e.X, e.Y)))
+                    If hi.Column Is Nothing Then Return
                     Dim TenCotDinhGia As String = hi.Column.FieldName.ToString()
                     ' A day column's field name such as "Thu_3_show" reduces to the day number
                     ' "3". Any other column leaves a non-numeric name and the drop is ignored.
@@ -166,8 +167,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                         End If
                         ' The undo snapshot is copied before Thu and Tiet change, so it holds the
                         ' position before the drop.
-                        Dim Su_kien_Undo = Su_kien_edit.Copy
                         If Not IsNothing(Su_kien_edit) Then
+                            Dim Su_kien_Undo = Su_kien_edit.Copy
                             Dim Thu As Integer = Su_kien_edit.Thu
                             Dim Tiet_cu As Integer = Su_kien_edit.Tiet
                             ' Thu and Tiet are set in advance so the range and teacher checks see
@@ -232,8 +233,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 ' 2.
                 Dim Buoi_hoc As Integer = strBuoiHoc.Replace("#", String.Empty)
                 Dim Su_kien_edit = mListSuKien.Where(Function(k) k.ID_lop_tc = ID_lop And k.Buoi_so = Buoi_hoc).FirstOrDefault
-                Dim Su_kien_Undo = Su_kien_edit.Copy
                 If Not IsNothing(Su_kien_edit) Then
+                    Dim Su_kien_Undo = Su_kien_edit.Copy
                     If Not Su_kien_edit.Locked Then
                         ' A room clash does not block the drop. The user may confirm and continue.
                         If isTrungLichPhongHocMessage(Su_kien_edit, dtrDrag("ID_phong"), TenCotDinhGia, Tiet, mTu_tuan, mDen_tuan) <> String.Empty Then
@@ -267,8 +268,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 Dim ID_lop As Integer = IIf(IsNumeric(DirectCast(grvSuKien, GridView).GetFocusedDataRow()("ID_lop_tc")), DirectCast(grvSuKien, GridView).GetFocusedDataRow()("ID_lop_tc"), -1)
                 Dim Buoi_hoc As Integer = strBuoiHoc.Replace("#", String.Empty)
                 Dim Su_kien_edit = mListSuKien.Where(Function(k) k.ID_lop_tc = ID_lop And k.Buoi_so = Buoi_hoc).FirstOrDefault
-                Dim Su_kien_Undo = Su_kien_edit.Copy
                 If Not IsNothing(Su_kien_edit) Then
+                    Dim Su_kien_Undo = Su_kien_edit.Copy
                     If Not Su_kien_edit.Locked Then
                         Dim ID_cb As String = Su_kien_edit.ID_cb
                         If isTrungLichGiaoVienMessage(Su_kien_edit, dtrDrag("ID_cb"), TenCotDinhGia, Tiet, mTu_ngay, mDen_ngay) <> String.Empty Then
