@@ -205,8 +205,8 @@ Partial Module mdlCommon
         prm(6) = New SqlParameter("@Nam_hoc", Nam_hoc)
         dtLop = Connect.SelectTableSP("STU_Lop_LoadAll_TKB", prm, True, CacheConnect.CacheExpiryTime.OneHour)
         luLop.Properties.DataSource = dtLop
-        luLop.Properties.ValueMember = "Ten_lop"
-        luLop.Properties.DisplayMember = "ID_lop"
+        luLop.Properties.ValueMember = "ID_lop"
+        luLop.Properties.DisplayMember = "Ten_lop"
     End Sub
 
     Public Sub FillLockUpEditPhongHoc(ByVal luPhongHoc As DevExpress.XtraEditors.GridLookUpEdit, Optional ID_co_so As Integer = 0, Optional ID_nha As Integer = 0, Optional ID_tang As Integer = 0)
@@ -219,8 +219,8 @@ Partial Module mdlCommon
         prm(2) = New SqlParameter("@ID_tang", ID_tang)
         dtLop = Connect.SelectTableSP("TKB_LoadDanhSachPhongHoc", prm, True, CacheConnect.CacheExpiryTime.OneHour)
         luPhongHoc.Properties.DataSource = dtLop
-        luPhongHoc.Properties.ValueMember = "So_phong"
-        luPhongHoc.Properties.DisplayMember = "ID_phong"
+        luPhongHoc.Properties.ValueMember = "ID_phong"
+        luPhongHoc.Properties.DisplayMember = "So_phong"
     End Sub
 
     ''' <summary>
@@ -297,10 +297,9 @@ Partial Module mdlCommon
                 Continue While
             End If
 
-            ' The scan stops at the sheet's last used column, not at maxCol, so a run that starts
-            ' before maxCol can be merged past it. For example, maxCol = 3 with "X" in columns 2
-            ' to 5 merges B to E.
-            While nextCol <= worksheet.Dimension.End.Column AndAlso worksheet.Cells(row, nextCol).Text = startValue
+            ' The scan stops at maxCol, so a run that starts before maxCol ends there at the
+            ' latest. For example, maxCol = 3 with "X" in columns 2 to 5 merges B to C.
+            While nextCol <= maxCol AndAlso worksheet.Cells(row, nextCol).Text = startValue
                 nextCol += 1
             End While
 
@@ -317,14 +316,16 @@ Partial Module mdlCommon
         ' Rows counts the rows of the used range, so the walk assumes that range starts at row 1.
         Dim maxRow = worksheet.Dimension.Rows
 
-        For i = 1 To maxRow - 1
-            Dim currentCell = worksheet.Cells(i, columnIndex)
+        Dim startRow = 1
+        For i = 1 To maxRow
+            Dim currentCell = worksheet.Cells(startRow, columnIndex)
             Dim nextCell = worksheet.Cells(i + 1, columnIndex)
 
             ' Unlike the row version, blank cells compare equal here, so neighbouring blanks are
             ' merged as well.
-            If currentCell.Text = nextCell.Text Then
-                worksheet.Cells(currentCell.Address & ":" & nextCell.Address).Merge = True
+            If i = maxRow OrElse currentCell.Text <> nextCell.Text Then
+                If i > startRow Then worksheet.Cells(currentCell.Address & ":" & worksheet.Cells(i, columnIndex).Address).Merge = True
+                startRow = i + 1
             End If
         Next
     End Sub
@@ -346,8 +347,8 @@ Partial Module mdlCommon
                               "ISNULL(ghrb.Ca,gh.Ca)Ca,ISNULL(ghrb.TimeStart,gh.TimeStart)TimeStart,ISNULL(ghrb.TimeEnd,gh.TimeEnd)TimeEnd," & vbCrLf &
                               "ISNULL(ghrb.TimeStartPractice,gh.TimeStartPractice)TimeStartPractice,ISNULL(ghrb.TimeEndPractice,gh.TimeEndPractice)TimeEndPractice" & vbCrLf &
                               "FROM dmGioHoc gh LEFT JOIN" & vbCrLf &
-                              $"dmGioHocRangBuoc ghrb ON gh.Tiet = ghrb.Tiet AND ( {ID_he} = 0 OR ghrb.ID_he = {ID_he}) LEFT JOIN" & vbCrLf &
-                              $"PLAN_HocKyDangKy_TC c ON (ghrb.Hoc_ky = c.Hoc_ky And ghrb.Nam_hoc = c.Nam_hoc And c.Hoc_ky = {Hoc_ky} And c.Nam_hoc = '{Replace(Nam_hoc, "'", "''")}'))" & vbCrLf &
+                              $"(dmGioHocRangBuoc ghrb JOIN PLAN_HocKyDangKy_TC c ON (ghrb.Hoc_ky = c.Hoc_ky And ghrb.Nam_hoc = c.Nam_hoc And c.Hoc_ky = {Hoc_ky} And c.Nam_hoc = '{Replace(Nam_hoc, "'", "''")}'))" & vbCrLf &
+                              $"ON gh.Tiet = ghrb.Tiet AND ( {ID_he} = 0 OR ghrb.ID_he = {ID_he}))" & vbCrLf &
                               "SELECT * FROM tbGioHoc JOIN " & vbCrLf &
                               "dbo.dmCaHoc ca ON ca.Ca = tbGioHoc.Ca"
         dt = Connect.SelectTable(query, True, CacheConnect.CacheExpiryTime.OneHour)
@@ -365,8 +366,8 @@ Partial Module mdlCommon
                               "ISNULL(ghrb.Ca,gh.Ca)Ca,ISNULL(ghrb.TimeStart,gh.TimeStart)TimeStart,ISNULL(ghrb.TimeEnd,gh.TimeEnd)TimeEnd," & vbCrLf &
                               "ISNULL(ghrb.TimeStartPractice,gh.TimeStartPractice)TimeStartPractice,ISNULL(ghrb.TimeEndPractice,gh.TimeEndPractice)TimeEndPractice" & vbCrLf &
                               "FROM dmGioHoc gh LEFT JOIN" & vbCrLf &
-                              $"dmGioHocRangBuoc ghrb ON gh.Tiet = ghrb.Tiet AND ( {ID_he} = 0 OR ghrb.ID_he = {ID_he}) LEFT JOIN" & vbCrLf &
-                              $"PLAN_HocKyDangKy_TC c ON (ghrb.Hoc_ky = c.Hoc_ky And ghrb.Nam_hoc = c.Nam_hoc And c.Ky_dang_ky = {Ky_dang_ky}))" & vbCrLf &
+                              $"(dmGioHocRangBuoc ghrb JOIN PLAN_HocKyDangKy_TC c ON (ghrb.Hoc_ky = c.Hoc_ky And ghrb.Nam_hoc = c.Nam_hoc And c.Ky_dang_ky = {Ky_dang_ky}))" & vbCrLf &
+                              $"ON gh.Tiet = ghrb.Tiet AND ( {ID_he} = 0 OR ghrb.ID_he = {ID_he}))" & vbCrLf &
                               "SELECT * FROM tbGioHoc JOIN " & vbCrLf &
                               "dbo.dmCaHoc ca ON ca.Ca = tbGioHoc.Ca"
         dt = Connect.SelectTable(query, True, CacheConnect.CacheExpiryTime.OneHour)
