@@ -461,17 +461,18 @@ WHERE 1=1"
     End Function
 
     Public Function TinhSoTuan(ByVal TuNgay As Date, ByVal DenNgay As Date) As Integer
-        Dim day1 As Integer = DenNgay.DayOfWeek
+        Dim day1 As Integer = TuNgay.DayOfWeek
         Dim day2 As Integer = DenNgay.DayOfWeek
 
-        ' Only day1 varies; day2 is always 0, so the week is added only when both dates fall on
-        ' the same weekday. Monday to the Monday 14 days later gives 14 \ 7 = 2, plus 1 = 3;
-        ' Monday to the Sunday 13 days later gives 1.
-        day1 = (day1 - CInt(TuNgay.DayOfWeek) + 7) Mod 7
-        day2 = (day2 - CInt(DenNgay.DayOfWeek) + 7) Mod 7
+        ' Weekdays are counted from Monday (0) to Sunday (6), and the weeks counted are the Monday
+        ' to Sunday weeks that the range touches: one more when DenNgay's weekday is earlier than
+        ' TuNgay's. Monday to the Monday 14 days later gives 14 \ 7 + 1 = 3; Monday to the Sunday
+        ' 13 days later gives 2; Thursday to the Monday 11 days later gives 3.
+        day1 = (day1 - CInt(DayOfWeek.Monday) + 7) Mod 7
+        day2 = (day2 - CInt(DayOfWeek.Monday) + 7) Mod 7
 
-        Dim sotuan As Integer = (DenNgay - TuNgay).Days \ 7
-        If Not day1 > day2 Then sotuan += 1
+        Dim sotuan As Integer = (DenNgay - TuNgay).Days \ 7 + 1
+        If day1 > day2 Then sotuan += 1
 
         Return sotuan
     End Function
