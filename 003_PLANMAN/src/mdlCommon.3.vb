@@ -6,6 +6,10 @@ Partial Module mdlCommon
 
 #Region "Dtat Table"
 
+    Private Function GroupFilterTerm(ByVal columnName As String, ByVal value As Object) As String
+        If IsDBNull(value) Then Return String.Format("{0} IS NULL", columnName)
+        Return String.Format("{0} = '{1}'", columnName, value.ToString().Replace("'", "''"))
+    End Function
     Public Function ToTableGroupCount(ByVal dt As DataTable, ByVal sortName As String, ByVal ParamArray columnNames() As String) As DataTable
         Dim newTable = dt.DefaultView.ToTable(True, columnNames)
         newTable.Columns.Add("Count", GetType(Integer))
@@ -13,9 +17,9 @@ Partial Module mdlCommon
             Dim filter As String = ""
             For i As Integer = 0 To columnNames.Count - 1
                 If i = 0 Then
-                    filter = String.Format("{0} = '{1}'", columnNames(i), row(columnNames(i)).ToString())
+                    filter = GroupFilterTerm(columnNames(i), row(columnNames(i)))
                 Else
-                    filter += String.Format(" AND {0} = '{1}'", columnNames(i), row(columnNames(i)).ToString())
+                    filter += " AND " & GroupFilterTerm(columnNames(i), row(columnNames(i)))
                 End If
             Next
             row("Count") = dt.Select(filter).Count()
@@ -37,8 +41,10 @@ Partial Module mdlCommon
         dataTable.Columns.Add(autoIncrementColumn)
 
         ' Cập nhật giá trị vào cột mới
+        Dim index As Integer = CInt(autoIncrementColumn.AutoIncrementSeed)
         For Each row As DataRow In dataTable.Rows
-            row(columnName) = dataTable.Rows.IndexOf(row)
+            row(columnName) = index
+            index += 1
         Next
     End Sub
     Public Function SumColumn(ByVal dt As DataTable, ByVal filedName As String) As Integer
@@ -56,7 +62,7 @@ Partial Module mdlCommon
     End Function
     Public Function SumColumn(ByVal ar() As DataRow, ByVal filedName As String) As Integer
         If IsNothing(ar) Then Return 0
-        If Not ar.CopyToDataTable().Columns.Contains(filedName) Then Return 0
+        If ar.Length = 0 OrElse Not ar(0).Table.Columns.Contains(filedName) Then Return 0
         Dim total As Integer = 0
         For Each item As DataRow In ar
             If Not String.IsNullOrEmpty(item(filedName).ToString()) Then
@@ -105,7 +111,7 @@ Partial Module mdlCommon
                 Dim existingRow As DataRow = result.AsEnumerable().First(Function(r) r(columKey).ToString() = value)
                 For Each column As DataColumn In inputTable.Columns
                     If column.ColumnName <> columKey Then
-                        If Not String.IsNullOrEmpty(row(column).ToString()) AndAlso existingRow(column.ColumnName).ToString() <> row(column).ToString() Then
+                        If column.DataType Is GetType(String) AndAlso Not String.IsNullOrEmpty(row(column).ToString()) AndAlso existingRow(column.ColumnName).ToString() <> row(column).ToString() Then
                             existingRow(column.ColumnName) = existingRow(column.ColumnName).ToString() & "," & row(column).ToString()
                         End If
                     End If
@@ -308,7 +314,7 @@ Partial Module mdlCommon
                 Return False
             End If
         Catch ex As Exception
-            Return True
+            Return False
         End Try
     End Function
 
@@ -403,6 +409,7 @@ ELSE
                 rowHandle += 1
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -420,7 +427,7 @@ ELSE
     End Function
     Public Function SelectLikesToTable(dt As DataTable, ByVal column As String, ByVal value As String) As DataTable
         Dim resultTable As DataTable = dt.Clone()
-        For Each row1 As DataRow In From row As DataRow In dt.Rows Where row.Field(Of String)(column).ToString().Contains(value)
+        For Each row1 As DataRow In From row As DataRow In dt.Rows Where row(column).ToString().Contains(value)
             resultTable.ImportRow(row1)
         Next row1
         Return resultTable
@@ -430,7 +437,7 @@ ELSE
         Dim value = dt.Rows(0)(Filter)
         For Each item As DataRow In dt.Rows
             If Not String.IsNullOrEmpty(item(Filter).ToString()) Then
-                If value < item(Filter) Then
+                If IsDBNull(value) OrElse value < item(Filter) Then
                     value = item(Filter)
                 End If
             End If
