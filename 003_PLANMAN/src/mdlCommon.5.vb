@@ -393,12 +393,12 @@ Partial Module mdlCommon
     Public Sub AddPageRange(rptMain As XtraReport, rpt As XtraReport)
         Try
             If System.IO.File.Exists(gPath + TypeName(rpt) + ".xml") Then rpt.LoadLayoutFromXml(gPath + TypeName(rpt) + ".xml")
-            ' The document must be built before it has pages to copy. Errors are ignored, so a
-            ' failing report adds no pages.
+            ' The document must be built before it has pages to copy. On an error the message is
+            ' shown, and a failing report adds no pages.
             rpt.CreateDocument()
             rptMain.Pages.AddRange(rpt.Pages)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Public Function GetReportDate() As String
