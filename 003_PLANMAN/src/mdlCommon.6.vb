@@ -134,6 +134,7 @@ ketthuc_ky_thu:
         Try
             If view Is Nothing Then Exit Sub
             Dim dv As DataView = TryCast(view.DataSource, DataView)
+            If dv Is Nothing AndAlso TypeOf view.DataSource Is DataTable Then dv = CType(view.DataSource, DataTable).DefaultView
             Dim filteredData As DataTable = GetFilteredGirdView(view).ToTable
             For i As Integer = 0 To dv.Count - 1
                 Dim rows As DataRow() = filteredData.Select(String.Format("{0} = '{1}'", FiledID, dv(i)(FiledID).ToString))
@@ -181,8 +182,11 @@ ketthuc_ky_thu:
             fg.Cols(i + 1).AllowMerging = True
             fg.Cols(i + 1).TextAlign = C1.Win.C1FlexGrid.TextAlignEnum.GeneralCenter
             Dim columnName As String = dt.Columns(i).Caption
-            Dim columnWidth As Double = columnName.Substring(columnName.IndexOf(";") + 1, columnName.Length - columnName.IndexOf(";") - 1)
-            columnName = columnName.Substring(0, columnName.IndexOf(";"))
+            Dim columnWidth As Double = -1
+            If columnName.IndexOf(";") >= 0 Then
+                columnWidth = columnName.Substring(columnName.IndexOf(";") + 1, columnName.Length - columnName.IndexOf(";") - 1)
+                columnName = columnName.Substring(0, columnName.IndexOf(";"))
+            End If
             dt.Columns(i).Caption = columnName
             ' Hide the columns that have no header
             If dt.Columns(i).Caption = "" Then
@@ -370,7 +374,6 @@ ketthuc_ky_thu:
             riLookup.AutoSearchColumnIndex = 1
 
 
-            riLookup = New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit()
             riLookup.DataSource = dt
             riLookup.ValueMember = dt.Columns(0).ColumnName
             riLookup.DisplayMember = dt.Columns(1).ColumnName
@@ -385,7 +388,7 @@ ketthuc_ky_thu:
             riLookup.NullText = "--Chọn giá trị--"
             Return riLookup
         Catch ex As Exception
-            Return riLookup
+            Throw
         End Try
     End Function
     Public Function AddItemLookUpEdit(riLookup As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit, SQLQuery As String, Optional Caption As String = "") As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
@@ -393,7 +396,7 @@ ketthuc_ky_thu:
             Dim dt As DataTable = Connect.SelectTable(SQLQuery, False, CacheConnect.CacheExpiryTime.FiveMinutes)
             Return AddItemLookUpEdit(riLookup, dt, Caption)
         Catch ex As Exception
-            Return riLookup
+            Throw
         End Try
     End Function
     Public Function AddItemLookUpEditNamHoc() As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
