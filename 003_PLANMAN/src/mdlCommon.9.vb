@@ -71,7 +71,7 @@ dbo.PLAN_MonTinChi_TC c On c.ID_mon_tc = b.ID_mon_tc JOIN
 WHERE c.Ky_dang_ky = {0}", Ky_dang_ky)
             Connect.Execute(mSql)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -202,8 +202,8 @@ WHERE a.ID_cb In ('" & Replace(ID_cb, "'", "''") & "')"
     End Sub
     Public Sub SetColInGridView(ByVal grvDanhSach As GridView, ByVal mTableFileName As String, ByRef mliColNotEdit As List(Of String))
         Try
-            ' Cleared first so the list holds only what the current settings mark as not editable.
-            mliColNotEdit.Clear()
+            ' Built apart first so the list holds only what the current settings mark as not editable.
+            Dim liNotEdit As New List(Of String)
             Dim dt = Connect.SelectTable(String.Format("SELECT * FROM {0} WHERE UserID = '{1}'", mTableFileName, gobjUser.UserID), False, CacheConnect.CacheExpiryTime.FiveMinutes)
 
             For Each r As DataRow In dt.Rows
@@ -211,10 +211,12 @@ WHERE a.ID_cb In ('" & Replace(ID_cb, "'", "''") & "')"
                 ' explicit false adds it to the list.
                 If Not String.IsNullOrEmpty(r("isEdit").ToString) Then
                     If r("isEdit") = False Then
-                        mliColNotEdit.Add(r("FieldName").ToString)
+                        liNotEdit.Add(r("FieldName").ToString)
                     End If
                 End If
             Next
+            mliColNotEdit.Clear()
+            mliColNotEdit.AddRange(liNotEdit)
             For Each col As DevExpress.XtraGrid.Columns.GridColumn In grvDanhSach.Columns
                 Dim arr As DataRow() = dt.Select("FieldName = '" & col.FieldName & "'")
                 ' Columns with no settings row keep their current caption and visibility.
@@ -224,7 +226,7 @@ WHERE a.ID_cb In ('" & Replace(ID_cb, "'", "''") & "')"
                 End If
             Next
         Catch ex As Exception
-
+            XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
