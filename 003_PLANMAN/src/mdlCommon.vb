@@ -135,7 +135,7 @@ Partial Module mdlCommon
                     End If
 
                     ' Bổ sung các năm còn thiếu trong khoảng năm học
-                    For Year As Integer = minYear To maxYear - 1
+                    For Year As Integer = minYear To maxYear
                         If namHocData.Select($"Nam = {Year}").Length = 0 Then
                             Dim dr = namHocData.NewRow
                             dr("Nam") = Year
@@ -159,7 +159,7 @@ Partial Module mdlCommon
                                 ' For a per-term table that already exists, every column of the
                                 ' base table is pushed onto it. A column present once is altered
                                 ' to the base type and length; any other column is added.
-                                Dim sQL As String = $"SELECT COLUMN_NAME, DATA_TYPE, CHARACTER_MAXIMUM_LENGTH, IS_NULLABLE, COLUMN_DEFAULT FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = '{tableName}'"
+                                Dim sQL As String = $"SELECT COLUMN_NAME, DATA_TYPE, CHARACTER_MAXIMUM_LENGTH, IS_NULLABLE, COLUMN_DEFAULT, NUMERIC_PRECISION, NUMERIC_SCALE FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = '{tableName}'"
                                 Dim daTableColumns = Connect.SelectTable(sQL, False, CacheConnect.CacheExpiryTime.FiveMinutes)
                                 Dim sQLN As String = $"SELECT COLUMN_NAME, DATA_TYPE, CHARACTER_MAXIMUM_LENGTH, IS_NULLABLE, COLUMN_DEFAULT FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = '{tableNameItem}'"
                                 Dim daTableColumnsN = Connect.SelectTable(sQLN, False, CacheConnect.CacheExpiryTime.FiveMinutes)
@@ -177,6 +177,10 @@ Partial Module mdlCommon
                                         ' Thêm độ dài cho các kiểu dữ liệu có độ dài
                                         If CHARACTER_MAXIMUM_LENGTH > 0 Then
                                             sqlQuery &= "(" & CHARACTER_MAXIMUM_LENGTH.ToString() & ")"
+                                        ElseIf CHARACTER_MAXIMUM_LENGTH = -1 Then
+                                            sqlQuery &= "(MAX)"
+                                        ElseIf DATA_TYPE = "DECIMAL" OrElse DATA_TYPE = "NUMERIC" Then
+                                            sqlQuery &= "(" & idrRowColumns("NUMERIC_PRECISION").ToString() & "," & idrRowColumns("NUMERIC_SCALE").ToString() & ")"
                                         End If
 
                                         ' Thêm thuộc tính NULL/NOT NULL
@@ -195,6 +199,9 @@ Partial Module mdlCommon
                                         ' Thêm thuộc tính NULL/NOT NULL
                                         If IS_NULLABLE = "NO" Then
                                             sqlQuery += " NOT NULL"
+                                            If Not String.IsNullOrEmpty(COLUMN_DEFAULT) Then
+                                                sqlQuery += " DEFAULT " & COLUMN_DEFAULT
+                                            End If
                                         End If
                                         Connect.Execute(sqlQuery)
                                     End If
