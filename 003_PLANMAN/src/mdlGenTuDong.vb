@@ -193,7 +193,7 @@ Module mdlGenTuDong
         Next
 
         Dim table As New DataTable
-        table.Columns.Add("Toan_tu")
+        table.Columns.Add("Toan_tu", GetType(Integer))
         Dim i As Integer = 0
         Dim So_Min As Integer = 0
         Dim So_Max As Integer = 0
@@ -212,7 +212,7 @@ Module mdlGenTuDong
             So_Max = r_toi_da(0)("Gia_tri")
             Toan_tu_max = r_toi_da(0)("Toan_tu")
         End If
-        Dim r() As DataRow = table.Select("Toan_tu " & Toan_tu_max & " '" & So_Max & "' AND Toan_tu " & Toan_tu_min & " '" & So_Min & "'")
+        Dim r() As DataRow = table.Select("Toan_tu " & Toan_tu_max & " " & So_Max & " AND Toan_tu " & Toan_tu_min & " " & So_Min)
         If (r.Length > 0) Then
             Dim idx As Integer = Random(0, r.Length)
             Return r(idx)("Toan_tu")
@@ -446,10 +446,10 @@ Module mdlGenTuDong
             If (isTrungPhong > 0) Then
                 'Tinh do thich nghi - So tuan phong dang xet da co ai su dung chua
                 Dim Dieu_kien_thu = "Thu = " & r1("Thu")
-                ' Only sessions whose week range covers this row's whole Tu_tuan to Den_tuan range
+                ' Only sessions whose week range overlaps this row's Tu_tuan to Den_tuan range
                 ' count. The teacher and class checks use the same week filter.
-                Dim Dieu_kien_tuan = "Tu_tuan <= " & r1("Tu_tuan") & " AND Den_tuan >= " & r1("Den_tuan")
-                Dim Dieu_kien_tiet = r1("Tiet") + 1 & " <= (Tiet + So_tiet) AND " & r1("Tiet") + r1("So_tiet") - 1 & " >= " & r1("Tiet")
+                Dim Dieu_kien_tuan = "Tu_tuan <= " & r1("Den_tuan") & " AND Den_tuan >= " & r1("Tu_tuan")
+                Dim Dieu_kien_tiet = r1("Tiet") + 1 & " <= (Tiet + So_tiet) AND " & r1("Tiet") + r1("So_tiet") - 1 & " >= Tiet"
                 ' Any error while building or running this filter is swallowed, and the row then
                 ' earns no room points.
                 Try
@@ -469,8 +469,8 @@ Module mdlGenTuDong
                 'Tinh do thich nghi - So tuan giao vien co lop khac trung lich khong
                 Dim Dieu_kien_thu = "Thu = " & r1("Thu")
                 Dim Dieu_kien_cb = "ID_cb = " & r1("ID_cb")
-                Dim Dieu_kien_tuan = "Tu_tuan <= " & r1("Tu_tuan") & " AND Den_tuan >= " & r1("Den_tuan")
-                Dim Dieu_kien_tiet = r1("Tiet") + 1 & " <= (Tiet + So_tiet) AND " & r1("Tiet") + r1("So_tiet") - 1 & " >= " & r1("Tiet")
+                Dim Dieu_kien_tuan = "Tu_tuan <= " & r1("Den_tuan") & " AND Den_tuan >= " & r1("Tu_tuan")
+                Dim Dieu_kien_tiet = r1("Tiet") + 1 & " <= (Tiet + So_tiet) AND " & r1("Tiet") + r1("So_tiet") - 1 & " >= Tiet"
                 ' Unlike the room check, a filter error here is not caught and reaches the caller.
                 Dim r() As DataRow = dtSuKien.Select("(" & Dieu_kien_cb & ") AND (" & Dieu_kien_tuan & ") AND (" & Dieu_kien_tiet & ") AND (" & Dieu_kien_thu & ")")
                 If r.Length <= 1 Then
@@ -482,9 +482,9 @@ Module mdlGenTuDong
             If isTrungPhamVi > 0 Then
                 'Tinh do thich nghi - Su kien khong dan den bi trung lich cua khoi lop khac
                 Dim Dieu_kien_thu = "Thu = " & r1("Thu")
-                Dim Dieu_kien_lop = "ID_lops = " & r1("ID_lops")
-                Dim Dieu_kien_tuan = "Tu_tuan <= " & r1("Tu_tuan") & " AND Den_tuan >= " & r1("Den_tuan")
-                Dim Dieu_kien_tiet = r1("Tiet") + 1 & " <= (Tiet + So_tiet) AND " & r1("Tiet") + r1("So_tiet") - 1 & " >= " & r1("Tiet")
+                Dim Dieu_kien_lop = "ID_lops = '" & r1("ID_lops").ToString().Replace("'", "''") & "'"
+                Dim Dieu_kien_tuan = "Tu_tuan <= " & r1("Den_tuan") & " AND Den_tuan >= " & r1("Tu_tuan")
+                Dim Dieu_kien_tiet = r1("Tiet") + 1 & " <= (Tiet + So_tiet) AND " & r1("Tiet") + r1("So_tiet") - 1 & " >= Tiet"
                 Dim r() As DataRow = dtSuKien.Select("(" & Dieu_kien_lop & ") AND (" & Dieu_kien_tuan & ") AND (" & Dieu_kien_tiet & ") AND (" & Dieu_kien_thu & ")")
                 If r.Length <= 1 Then
                     Do_thich_nghi = Do_thich_nghi + isTrungPhamVi
@@ -508,8 +508,8 @@ Module mdlGenTuDong
         ' Any exception is swallowed. dtCa_the_12 and dtCa_the_21 then stay as passed in, while
         ' the sources may already be partly changed.
         Try
-            ' A cut point lies in 0 to Count-1. Example: with 5 rows and cut 2, rows 0 and 1 take
-            ' parent 1's value into parent 2, and rows 2 to 4 take parent 2's value into parent 1.
+            ' A cut point lies in 0 to Count-1. Example: with 5 rows and cut 2, rows 0 and 1 keep
+            ' each parent's own value, and rows 2 to 4 swap values between the two parents.
             Dim Idx_mm_1 As Integer = Random(0, dtCa_the_1.Rows.Count)
             Dim Idx_mm_2 As Integer = Random(0, dtCa_the_1.Rows.Count)
             Dim Idx_mm_3 As Integer = Random(0, dtCa_the_1.Rows.Count)
@@ -517,32 +517,23 @@ Module mdlGenTuDong
 
             For i_mm As Integer = 0 To dtCa_the_1.Rows.Count - 1
                 If isXepGiaoVien > 0 Then
-                    If i_mm < Idx_mm_1 Then
-                        dtCa_the_2.Rows(i_mm)("ID_cb") = dtCa_the_1.Rows(i_mm)("ID_cb")
-                    Else
-                        dtCa_the_1.Rows(i_mm)("ID_cb") = dtCa_the_2.Rows(i_mm)("ID_cb")
+                    If i_mm >= Idx_mm_1 Then
+                        HoanDoiGiaTri(dtCa_the_1.Rows(i_mm), dtCa_the_2.Rows(i_mm), "ID_cb")
                     End If
                 End If
 
                 If isXepPhong > 0 Then
-                    If i_mm < Idx_mm_2 Then
-                        dtCa_the_2.Rows(i_mm)("ID_phong") = dtCa_the_1.Rows(i_mm)("ID_phong")
-                    Else
-                        dtCa_the_1.Rows(i_mm)("ID_phong") = dtCa_the_2.Rows(i_mm)("ID_phong")
+                    If i_mm >= Idx_mm_2 Then
+                        HoanDoiGiaTri(dtCa_the_1.Rows(i_mm), dtCa_the_2.Rows(i_mm), "ID_phong")
                     End If
                 End If
 
-                If i_mm < Idx_mm_3 Then
-                    dtCa_the_2.Rows(i_mm)("Thu") = dtCa_the_1.Rows(i_mm)("Thu")
-
-                Else
-                    dtCa_the_1.Rows(i_mm)("Thu") = dtCa_the_2.Rows(i_mm)("Thu")
+                If i_mm >= Idx_mm_3 Then
+                    HoanDoiGiaTri(dtCa_the_1.Rows(i_mm), dtCa_the_2.Rows(i_mm), "Thu")
                 End If
 
-                If i_mm < Idx_mm_4 Then
-                    dtCa_the_2.Rows(i_mm)("Tiet") = dtCa_the_1.Rows(i_mm)("Tiet")
-                Else
-                    dtCa_the_1.Rows(i_mm)("Tiet") = dtCa_the_2.Rows(i_mm)("Tiet")
+                If i_mm >= Idx_mm_4 Then
+                    HoanDoiGiaTri(dtCa_the_1.Rows(i_mm), dtCa_the_2.Rows(i_mm), "Tiet")
                 End If
             Next
             dtCa_the_12 = dtCa_the_1.Copy
@@ -550,6 +541,12 @@ Module mdlGenTuDong
         Catch ex As Exception
 
         End Try
+    End Sub
+
+    Private Sub HoanDoiGiaTri(ByVal r1 As DataRow, ByVal r2 As DataRow, ByVal Ten_cot As String)
+        Dim tmp As Object = r1(Ten_cot)
+        r1(Ten_cot) = r2(Ten_cot)
+        r2(Ten_cot) = tmp
     End Sub
 
     ''' <summary>
