@@ -19,6 +19,11 @@ Module mld_LoadAsyncImage
         myView = TryCast(src.FocusedView, GridView)
         Dim dtb As DataTable = TryCast(src.DataSource, DataTable)
         cancelTaskSourceGridView.Cancel() 'in case this is being loaded in the background
+        SyncLock listCancelTaskSourceVisibleRow
+            For Each c As CancellationTokenSource In listCancelTaskSourceVisibleRow
+                c.Cancel()
+            Next
+        End SyncLock
         DisposeImageArr() 'in case this is being changed
         If dtb Is Nothing Then Exit Sub
         ReDim imageArr(dtb.Rows.Count - 1)
@@ -44,10 +49,10 @@ Module mld_LoadAsyncImage
                         fs.Close()
                     End Using
                 Else
-                    ' Stock picture for a missing file; False keeps ResizeImage from disposing it.
-                    img = ResizeImage(My.Resources.Close, THUMBNAIL_IMG_HEIGHT, False)
+                    ' Stock picture for a missing file; each access returns a new bitmap, so ResizeImage disposes it.
+                    img = ResizeImage(My.Resources.Close, THUMBNAIL_IMG_HEIGHT, True)
                 End If
-                imgArr(i) = img
+                If Interlocked.CompareExchange(imgArr(i), img, Nothing) IsNot Nothing Then img.Dispose()
             Else
                 Exit For
             End If
@@ -73,7 +78,7 @@ Module mld_LoadAsyncImage
                     e.Graphics.DrawImage(img, r)
                 Else
                     ' At most 20 row loads are tracked and the oldest is cancelled first.
-                    ' Cancellation is checked only when the load starts.
+                    ' Cancellation is checked when the load starts and again before its image is stored.
                     Dim cancel_check As New CancellationTokenSource
                     SyncLock listCancelTaskSourceVisibleRow
                         listCancelTaskSourceVisibleRow.Add(cancel_check)
@@ -94,17 +99,28 @@ Module mld_LoadAsyncImage
         If cancelSource.Token.IsCancellationRequested Then
             Exit Sub
         End If
-        Dim listIndex As Integer = myView.GetDataSourceRowIndex(e.RowHandle)
         Dim img As Image
         If System.IO.File.Exists(CStr(e.CellValue)) Then
             img = ResizeImage(Image.FromFile(CStr(e.CellValue)), THUMBNAIL_IMG_HEIGHT)
         Else
-            img = ResizeImage(My.Resources.Close, THUMBNAIL_IMG_HEIGHT, False)
+            img = ResizeImage(My.Resources.Close, THUMBNAIL_IMG_HEIGHT, True)
         End If
-        imageArr(listIndex) = img
+        ' Stores the image on the UI thread, where a data source change cancels this load first.
         ' Writes the same value back on the UI thread to make the grid redraw the cell, which then
         ' finds the cached image.
-        myView.GridControl.BeginInvoke(Sub() myView.SetRowCellValue(e.RowHandle, "Display Image", myView.GetRowCellValue(e.RowHandle, "Display Image")))
+        myView.GridControl.BeginInvoke(Sub()
+                                           If cancelSource.Token.IsCancellationRequested Then
+                                               img.Dispose()
+                                               Exit Sub
+                                           End If
+                                           Dim listIndex As Integer = myView.GetDataSourceRowIndex(e.RowHandle)
+                                           If listIndex < 0 Then
+                                               img.Dispose()
+                                               Exit Sub
+                                           End If
+                                           If Interlocked.CompareExchange(imageArr(listIndex), img, Nothing) IsNot Nothing Then img.Dispose()
+                                           myView.SetRowCellValue(e.RowHandle, "Display Image", myView.GetRowCellValue(e.RowHandle, "Display Image"))
+                                       End Sub)
     End Sub
 
     Private Sub DisposeImageArr()
