@@ -107,7 +107,7 @@ Partial Class rptBRILERIX_DanhSachDuThiKetThucHocPhan
         Me.XrTableCell8.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumRecordNumber()")})
         Me.XrTableCell8.Multiline = True
         Me.XrTableCell8.Name = "XrTableCell8"
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell8.Summary = XrSummary1
         Me.XrTableCell8.Text = "TT"
         Me.XrTableCell8.Weight = 0.41138419472250439R
