@@ -17,15 +17,24 @@ Public Class rptBRILERIX_DanhSachDuThiKetThucHocPhan
     End Sub
 
     Sub Bin()
+        Me.Ten_mon.DataBindings.Clear()
         Me.Ten_mon.DataBindings.Add("Text", Me.DataSource, "Ten_mon")
+        Me.So_phong.DataBindings.Clear()
         Me.So_phong.DataBindings.Add("Text", Me.DataSource, "So_phong")
+        Me.Ngay_thi.DataBindings.Clear()
         Me.Ngay_thi.DataBindings.Add("Text", Me.DataSource, "Ngay_thi", "{0:dd/MM/yyyy}")
+        Me.Ho_ten.DataBindings.Clear()
         Me.Ho_ten.DataBindings.Add("Text", Me.DataSource, "Ho_ten")
+        Me.Ten_lop.DataBindings.Clear()
         Me.Ten_lop.DataBindings.Add("Text", Me.DataSource, "Ten_lop")
+        Me.So_bao_danh.DataBindings.Clear()
         Me.So_bao_danh.DataBindings.Add("Text", Me.DataSource, "So_bao_danh")
+        Me.Ghi_chu_thi.DataBindings.Clear()
         Me.Ghi_chu_thi.DataBindings.Add("Text", Me.DataSource, "Ghi_chu_thi")
 
+        Me.Giao_vien1.DataBindings.Clear()
         Me.Giao_vien1.DataBindings.Add("Text", Me.DataSource, "Giao_vien1")
+        Me.Giao_vien2.DataBindings.Clear()
         Me.Giao_vien2.DataBindings.Add("Text", Me.DataSource, "Giao_vien2")
     End Sub
 End Class
