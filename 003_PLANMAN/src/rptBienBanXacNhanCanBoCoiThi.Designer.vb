@@ -131,7 +131,7 @@ Partial Class rptBienBanXacNhanCanBoCoiThi
         Me.XrTableCell41.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumRecordNumber()")})
         Me.XrTableCell41.Multiline = True
         Me.XrTableCell41.Name = "XrTableCell41"
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell41.Summary = XrSummary1
         resources.ApplyResources(Me.XrTableCell41, "XrTableCell41")
         '
@@ -582,7 +582,7 @@ Partial Class rptBienBanXacNhanCanBoCoiThi
         '
         'ZTong
         '
-        Me.ZTong.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "[ReportItems.ZTong].Sum([ReportItems.Tong])"), New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "Sum([Tong])")})
+        Me.ZTong.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "Sum([Tong])")})
         Me.ZTong.Multiline = True
         Me.ZTong.Name = "ZTong"
         resources.ApplyResources(Me.ZTong, "ZTong")
