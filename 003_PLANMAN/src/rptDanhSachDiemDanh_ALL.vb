@@ -55,6 +55,7 @@ Public Class rptDanhSachDiemDanh_ALL
             Dim rpt As rptDanhSachDiemDanh = Me.XrSubreport1.ReportSource
             rpt.Binding(table, TenMon, TenLopTC)
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub
