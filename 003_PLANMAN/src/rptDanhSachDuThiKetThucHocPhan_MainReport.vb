@@ -33,9 +33,12 @@ Public Class rptDanhSachDuThiKetThucHocPhan_MainReport
                     isKhong_hien_thi_SoBaoDanh = dt.Rows(0)("isKhong_hien_thi_SBD").ToString
                 End If
             End If
-            Dim rp As rptDanhSachDuThiKetThucHocPhan = XrSubreport1.ReportSource
+            Dim rp As New rptDanhSachDuThiKetThucHocPhan()
+            XrSubreport1.ReportSource = rp
             rp.Binding(dictData(key_), isKhong_hien_thi_SoBaoDanh)
         Catch ex As Exception
+            System.Diagnostics.Trace.TraceError(ex.ToString())
+            e.Cancel = True
         End Try
     End Sub
 
