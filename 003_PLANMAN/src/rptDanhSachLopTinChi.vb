@@ -20,8 +20,8 @@ Public Class rptDanhSachLopTinChi
     Friend WithEvents XrTable2 As DevExpress.XtraReports.UI.XRTable
     Friend WithEvents XrTableRow2 As DevExpress.XtraReports.UI.XRTableRow
     ''' <summary>
-    ''' This row-number cell uses a RecordNumber summary that runs per page, so numbering restarts
-    ''' at 1 on every page.
+    ''' This row-number cell uses a RecordNumber summary that runs over the whole report, so numbering
+    ''' continues across pages.
     ''' </summary>
     Friend WithEvents XrTableCell7 As DevExpress.XtraReports.UI.XRTableCell
     Friend WithEvents Ma_sv As DevExpress.XtraReports.UI.XRTableCell
@@ -201,7 +201,7 @@ Public Class rptDanhSachLopTinChi
         Me.XrTableCell7.Name = "XrTableCell7"
         Me.XrTableCell7.StylePriority.UseBorders = False
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell7.Summary = XrSummary1
         Me.XrTableCell7.Text = "123"
         Me.XrTableCell7.Weight = 0.0753375563379479R
