@@ -54,6 +54,7 @@ Public Class rptDanhSachLopTinChi_ALL
             Dim rpt As rptDanhSachLopTinChi = Me.XrSubreport1.ReportSource
             rpt.Binding(table, TenMon, TenLopTC)
         Catch ex As Exception
+            e.Cancel = True
         End Try
 
     End Sub
