@@ -37,6 +37,7 @@ Partial Public Class rptDanhSachPhongThiKemDiemThanhPhan_MainReport
             Dim rpt As rptDanhSachPhongThiKemDiemThanhPhan = XrSubreport1.ReportSource
             rpt.Binding(dictData.Item(keyValue), dictDataTP.Item(keyValue))
         Catch ex As Exception
+            e.Cancel = True
         End Try
 
     End Sub
