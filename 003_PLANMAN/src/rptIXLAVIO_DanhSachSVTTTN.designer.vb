@@ -503,7 +503,7 @@ Partial Class rptIXLAVIO_DanhSachSVTTTN
         Me.grSTT.StylePriority.UseBorders = False
         Me.grSTT.StylePriority.UseFont = False
         Me.grSTT.StylePriority.UseTextAlignment = False
-        XrSummary8.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary8.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.grSTT.Summary = XrSummary8
         Me.grSTT.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.grSTT.Weight = 0.18435218757694205R
