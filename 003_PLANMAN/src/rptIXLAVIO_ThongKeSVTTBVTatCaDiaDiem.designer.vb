@@ -486,7 +486,7 @@ Partial Class rptIXLAVIO_ThongKeSVTTBVTatCaDiaDiem
         Me.grTongKy1.Name = "grTongKy1"
         Me.grTongKy1.StylePriority.UseBorders = False
         Me.grTongKy1.StylePriority.UseTextAlignment = False
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.grTongKy1.Summary = XrSummary3
         Me.grTongKy1.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         Me.grTongKy1.Weight = 0.3745486015725882R
@@ -509,7 +509,7 @@ Partial Class rptIXLAVIO_ThongKeSVTTBVTatCaDiaDiem
         Me.grTongKy2.Multiline = True
         Me.grTongKy2.Name = "grTongKy2"
         Me.grTongKy2.StylePriority.UseBorders = False
-        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary4.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.grTongKy2.Summary = XrSummary4
         Me.grTongKy2.Weight = 0.3745496537619343R
         '
@@ -520,7 +520,7 @@ Partial Class rptIXLAVIO_ThongKeSVTTBVTatCaDiaDiem
         Me.grCaNam.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumSum([Ca_nam])")})
         Me.grCaNam.Name = "grCaNam"
         Me.grCaNam.StylePriority.UseBorders = False
-        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary5.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.grCaNam.Summary = XrSummary5
         Me.grCaNam.Weight = 0.31852728428881305R
         '
