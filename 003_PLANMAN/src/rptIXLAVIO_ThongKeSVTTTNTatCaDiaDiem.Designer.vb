@@ -449,7 +449,7 @@ Partial Class rptIXLAVIO_ThongKeSVTTTNTatCaDiaDiem
         Me.grTongSV.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumSum([Tong_cong])")})
         Me.grTongSV.Name = "grTongSV"
         Me.grTongSV.StylePriority.UseBorders = False
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.grTongSV.Summary = XrSummary2
         Me.grTongSV.Weight = 0.2252433546681243R
         '
