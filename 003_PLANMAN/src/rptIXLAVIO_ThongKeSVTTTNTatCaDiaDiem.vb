@@ -56,7 +56,7 @@ Public Class rptIXLAVIO_ThongKeSVTTTNTatCaDiaDiem
 
             rowGroupDiaDiem.Name = "ZCS." & dt.Rows(dt.Rows.Count - 1)("ID_co_so")
             Dim summTC As New XRSummary With {.Running = SummaryRunning.Group}
-            rowGroupDiaDiem.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", String.Format("sumSum([{0}])", "T." & dt.Rows(dt.Rows.Count - 1)("ID_co_so")))})
+            rowGroupDiaDiem.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", String.Format("sumSum([{0}])", "CS." & dt.Rows(dt.Rows.Count - 1)("ID_co_so")))})
             rowGroupDiaDiem.Summary = summTC
 
             _width = _width / dt.Rows.Count
