@@ -101,7 +101,7 @@ Partial Class rptIXLAVIO_ThongKeSoLuongSVTTCD
         Me.STT.Name = "STT"
         Me.STT.StylePriority.UseBorders = False
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.STT.Summary = XrSummary1
         Me.STT.Weight = 0.16485143965694029R
         '
@@ -449,7 +449,7 @@ Partial Class rptIXLAVIO_ThongKeSoLuongSVTTCD
         Me.TongSVGroup.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumSum([Si_so])")})
         Me.TongSVGroup.Name = "TongSVGroup"
         Me.TongSVGroup.StylePriority.UseBorders = False
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.TongSVGroup.Summary = XrSummary3
         Me.TongSVGroup.Weight = 0.3084096466719211R
         '
