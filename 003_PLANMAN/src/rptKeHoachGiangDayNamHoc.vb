@@ -23,7 +23,7 @@ Public Class rptKeHoachGiangDayNamHoc
             Dim subReport As rptKeHoachGiangDayNamHoc_Sub = CType(Me.XrSubreport1.ReportSource, rptKeHoachGiangDayNamHoc_Sub)
             subReport.oa(dt)
         Catch ex As Exception
-
+            e.Cancel = True
         End Try
     End Sub
 End Class
