@@ -113,11 +113,16 @@ Public Class rptKeHoachNam
 
     End Sub
 
+    Private isDrawn As Boolean = False
+
     Private Sub rptKeHoachNam_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
         Dim ds As DataSet = DataSource
         ' The DataSet must contain a "KeHoachTuan" table with Tu_ngay, Den_ngay and ID_kh_tuan
         ' columns.
         Dim dtKeHoachTuan As DataTable = ds.Tables("KeHoachTuan")
-        Drawing(dtKeHoachTuan)
+        If Not isDrawn Then
+            isDrawn = True
+            Drawing(dtKeHoachTuan)
+        End If
     End Sub
 End Class
