@@ -1,4 +1,6 @@
 Public Class rptKeHoachNamHoc
+    Private daVeCotTuan As Boolean = False
+
     Sub New(ByVal ds As DataSet)
 
         ' This call is required by the Windows Form Designer.
@@ -107,6 +109,8 @@ Public Class rptKeHoachNamHoc
         Dim MySet As DataSet = DirectCast(Me.DataSource, DataSet)
         ' The DataSet given to the constructor must contain a table named KeHoachTuan.
         Dim dtKeHoachTuan As DataTable = MySet.Tables("KeHoachTuan")
+        If daVeCotTuan Then Exit Sub
+        daVeCotTuan = True
         Drawing(dtKeHoachTuan)
     End Sub
 End Class
