@@ -76,7 +76,7 @@ Public Class rptKeHoachSub
         dtTemp = GetSource(dv, dtTemp)
         Me.DataSource = dtTemp
         ' Code columns share the designer width of Nganh, e.g. 300 over 3 columns gives 100 each.
-        Dim wNganh As Decimal = Nganh.WidthF / (dtTemp.Columns.Count - Me.khTuan.Count)
+        Dim wNganh As Decimal = If(dtTemp.Columns.Count > Me.khTuan.Count, Nganh.WidthF / (dtTemp.Columns.Count - Me.khTuan.Count), Nganh.WidthF)
         Select Case dtTemp.Columns.Count - Me.khTuan.Count
             Case 1
                 ' The last code column binds to the designer cell and the rest are inserted to its
@@ -90,8 +90,9 @@ Public Class rptKeHoachSub
                     If Insert Then
                         cell = XrTableChiTiet.InsertColumnToLeft(Nganh)(0)
                     Else
-                        For j As Integer = dtTemp.Columns.Count - 2 - i To 0
-                            cell = Nganh.PreviousCell
+                        cell = Nganh
+                        For j As Integer = 0 To dtTemp.Columns.Count - 2 - i
+                            cell = cell.PreviousCell
                         Next
                     End If
                     cell.DataBindings.Add("Text", Me.DataSource, dtTemp.Columns(i).ColumnName)
@@ -118,8 +119,9 @@ Public Class rptKeHoachSub
                     If Insert Then
                         cell = XrTableChiTiet.InsertColumnToLeft(Ghi_chu)(0)
                     Else
-                        For j As Integer = Me.khTuan.Count - 2 - i To 0
-                            cell = Ghi_chu.PreviousCell
+                        cell = Ghi_chu
+                        For j As Integer = 0 To Me.khTuan.Count - 2 - i
+                            cell = cell.PreviousCell
                         Next
                     End If
 
