@@ -28,6 +28,7 @@ Public Class rptKetQuaThiLai_MainReport
             Dim rp As rptKetQuaThiLai = XrSubreport1.ReportSource
             rp.Binding(dictData(key_))
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
