@@ -107,7 +107,7 @@ Public Class rptLichMoPhong
                     lb.CanGrow = False
                     ' The cell spans all du merged periods.
                     lb.WidthF = Convert.ToSingle(chiaTiet * du)
-                    Dim x As New Decimal(XrTableCell_so_phong.LocationF.X + XrTableCell_so_phong.WidthF + Convert.ToSingle(chiaTiet * ((thu * (tiet_ket_thuc - tiet_bat_dau + 1)) + tTietIndex)))
+                    Dim x As New Decimal(XrTableCell_so_phong.LocationF.X + XrTableCell_so_phong.WidthF + Convert.ToSingle(chiaTiet * (((thu - thu_bat_dau) * (tiet_ket_thuc - tiet_bat_dau + 1)) + (tTietIndex - tiet_bat_dau))))
                     Dim y As New Decimal(XrTableCell_so_phong.HeightF * i)
                     lb.LocationF = New PointF(Convert.ToSingle(x), Convert.ToSingle(y))
                     lb.Borders = DevExpress.XtraPrinting.BorderSide.Left + DevExpress.XtraPrinting.BorderSide.Bottom
