@@ -89,7 +89,7 @@ Partial Class rptLichThiBoMon
         Me.Thu.StylePriority.UseBorders = False
         Me.Thu.StylePriority.UseTextAlignment = False
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.Thu.Summary = XrSummary1
         Me.Thu.Text = "100"
         Me.Thu.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
