@@ -25,8 +25,10 @@ Public Class rptLichThiTongQuat
     End Sub
 
     Private Sub DrawContent()
-        ' With no weeks this also returns before Thu and Buoi are bound, so those cells keep their
-        ' designer text.
+        Me.Thu.DataBindings.Add("Text", Me.DataSource, "Thu")
+        Me.Buoi.DataBindings.Add("Text", Me.DataSource, "Buoi")
+
+        ' With no weeks there are no week columns to add.
         If dtKeHoachTuan.Rows.Count = 0 Then
             Exit Sub
         End If
@@ -52,9 +54,6 @@ Public Class rptLichThiTongQuat
             cellDetail.Borders = BorderSide.Left Or BorderSide.Bottom
             cellDetail.TextAlignment = TextAlignment.MiddleCenter
         Next
-
-        Me.Thu.DataBindings.Add("Text", Me.DataSource, "Thu")
-        Me.Buoi.DataBindings.Add("Text", Me.DataSource, "Buoi")
     End Sub
 
 #End Region
@@ -63,11 +62,13 @@ Public Class rptLichThiTongQuat
         Try
             ' Starting from -1, the first call gives 0, which matches the first row's index.
             count += 1
+            Dim Current_Value As String = Me.GetCurrentColumnValue("Thu")
+            If count > 0 AndAlso Current_Value = CStr(Me.GetPreviousColumnValue("Thu")) Then
+                Me.Thu.Text = ""
+            End If
             If count = source.Rows.Count - 1 Then
                 Me.Thu.Borders = BorderSide.Left Or BorderSide.Bottom
-                Me.Thu.Text = ""
             Else
-                Dim Current_Value As String = Me.GetCurrentColumnValue("Thu")
                 Dim Next_Value As String = Me.GetNextColumnValue("Thu")
                 ' Leaving off the bottom border joins this day cell to the next row's when the day
                 ' name repeats.
@@ -75,7 +76,6 @@ Public Class rptLichThiTongQuat
                     Me.Thu.Borders = BorderSide.Left
                 Else
                     Me.Thu.Borders = BorderSide.Left Or BorderSide.Bottom
-                    Me.Thu.Text = ""
                 End If
             End If
         Catch ex As Exception

@@ -282,6 +282,10 @@ Namespace DevExpress.XtraReports.UI
             If CurrentRun Is Nothing OrElse CurrentRun.Index + 1 >= CurrentRun.Rows.Count Then Return Nothing
             Return CurrentRun.FieldValue(CurrentRun.Rows(CurrentRun.Index + 1), fieldName)
         End Function
+        Public Function GetPreviousColumnValue(fieldName As String) As Object
+            If CurrentRun Is Nothing OrElse CurrentRun.Index < 1 Then Return Nothing
+            Return CurrentRun.FieldValue(CurrentRun.Rows(CurrentRun.Index - 1), fieldName)
+        End Function
     End Class
 
     Public Class DetailReportBand
