@@ -60,9 +60,13 @@ Public Class rptPlan_TKB_Tuan
         Me.N24.DataBindings.Add("Text", Me.DataSource, "N24")
     End Sub
 
+    Private Sub rptPlan_TKB_Tuan_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles MyBase.BeforePrint
+        count = 0
+    End Sub
+
     Private Sub Detail_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles Detail.BeforePrint
         ' Row numbers start at 1 and follow detail print order; count lives on the report
-        ' instance.
+        ' instance and is reset each time the document is built.
         count += 1
         STT.Text = count
     End Sub
