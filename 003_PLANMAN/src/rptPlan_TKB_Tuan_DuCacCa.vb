@@ -82,4 +82,8 @@ Public Class rptPlan_TKB_Tuan_DuCacCa
         count += 1
         STT.Text = count
     End Sub
+
+    Private Sub rptPlan_TKB_Tuan_DuCacCa_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        count = 0
+    End Sub
 End Class
