@@ -59,6 +59,10 @@ Public Class rptPlan_TKB_Tuan_GiangVien
 
     End Sub
 
+    Private Sub Report_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        count = 0
+    End Sub
+
     Private Sub Detail_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Detail.BeforePrint
         ' Numbers the rows 1, 2, 3 in the order they print.
         count = count + 1
