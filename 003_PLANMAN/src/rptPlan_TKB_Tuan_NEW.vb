@@ -59,4 +59,8 @@ Public Class rptPlan_TKB_Tuan_NEW
         count += 1
         STT.Text = CStr(count)
     End Sub
+
+    Private Sub rptPlan_TKB_Tuan_NEW_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        count = 0
+    End Sub
 End Class
