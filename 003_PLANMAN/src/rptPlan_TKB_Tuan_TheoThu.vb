@@ -42,8 +42,11 @@ Public Class rptPlan_TKB_Tuan_TheoThu
         N23.DataBindings.Add("Text", DataSource, "N23")
     End Sub
     Private Sub Detail_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Detail.BeforePrint
-        ' Never reset, so numbering starts at 1 only on a fresh instance.
+        ' Reset when each document is built, so numbering starts at 1 every time.
         count = count + 1
         STT.Text = count
+    End Sub
+    Private Sub rptPlan_TKB_Tuan_TheoThu_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        count = 0
     End Sub
 End Class
