@@ -377,7 +377,7 @@ Partial Class rptPlan_TKB_Tuan_TheoThu_TheoLop_CaKy
         Me.N23.Multiline = True
         Me.N23.Name = "N23"
         Me.N23.StylePriority.UseFont = False
-        Me.N23.Text = "N23"
+        Me.N23.Text = ""
         Me.N23.Weight = 1.1095983022284146R
         '
         'T72
