@@ -20,9 +20,13 @@ Public Class rptRENLANOR_DanhSachDuThiKetThucHocPhan_MainReport
             If Me.Key.Text.Length > 0 Then
                 strKey = Me.Key.Text
             End If
-            ' The hidden Key label holds the current row's key, which must exist in the
-            ' dictionary.
-            Dim dt = dictData(strKey)
+            ' The hidden Key label holds the current row's key; a row without a matching
+            ' table prints no subreport.
+            Dim dt As DataTable = Nothing
+            If strKey Is Nothing OrElse Not dictData.TryGetValue(strKey, dt) Then
+                e.Cancel = True
+                Return
+            End If
             Dim subR = CType(XrSubreport1.ReportSource, rptRENLANOR_DanhSachDuThiKetThucHocPhan)
             ' The one subreport instance is rebound to each group's table just before it prints.
             subR.Binding(dt)
