@@ -20,8 +20,8 @@ Public Class rptThoiKhoaBieuCoSo
         ' Errors here are ignored so the report still builds without a TDBC table; Tuan already
         ' carries a binding from Bingding.
         Try
-            Me.Tuan.DataBindings.Add("Text", Me.DataSource, "TDBC.Tuan_thu")
             Me.Tieu_de_bao_cao.DataBindings.Add("Text", Me.DataSource, "TDBC.Tieu_de_bao_cao")
+            Me.Tuan.DataBindings.Add("Text", Me.DataSource, "TDBC.Tuan_thu")
         Catch ex As Exception
         End Try
 
