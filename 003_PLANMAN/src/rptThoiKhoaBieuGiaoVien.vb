@@ -23,8 +23,8 @@ Public Class rptThoiKhoaBieuGiaoVien
         Bingding()
         ' Any failure here is swallowed, so Tuan and Tieu_de_bao_cao keep their designer text.
         Try
-            Tuan.DataBindings.Add("Text", DataSource, "TDBC.Tuan_thu")
             Tieu_de_bao_cao.DataBindings.Add("Text", DataSource, "TDBC.Tieu_de_bao_cao")
+            Tuan.DataBindings.Add("Text", DataSource, "TDBC.Tuan_thu")
         Catch ex As Exception
         End Try
 
