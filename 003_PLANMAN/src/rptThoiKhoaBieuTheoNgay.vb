@@ -24,7 +24,6 @@ Public Class rptThoiKhoaBieuTheoNgay
         Ma_cb.DataBindings.Add("Text", DataSource, "Ma_cb")
         Ho_ten.DataBindings.Add("Text", DataSource, "Ho_ten")
         Ky_hieu.DataBindings.Add("Text", DataSource, "Ky_hieu")
-        Ho_ten.DataBindings.Add("Text", DataSource, "Ho_ten")
         Ten_mon.DataBindings.Add("Text", DataSource, "Ten_mon")
         Ten_lop.DataBindings.Add("Text", DataSource, "Ten_lop")
 
