@@ -27,8 +27,8 @@ Public Class rptThoiKhoaBieu_ChiTiet
 
 
             ' Exceptions from these bindings are swallowed and the constructor still completes.
-            Me.Tuan.DataBindings.Add("Text", Me.DataSource, "TDBC.Tuan_thu")
             Me.Tieu_de_bao_cao.DataBindings.Add("Text", Me.DataSource, "TDBC.Tieu_de_bao_cao")
+            Me.Tuan.DataBindings.Add("Text", Me.DataSource, "TDBC.Tuan_thu")
         Catch ex As Exception
 
         End Try
