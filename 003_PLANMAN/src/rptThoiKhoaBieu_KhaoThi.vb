@@ -78,14 +78,14 @@ Public Class rptThoiKhoaBieu_KhaoThi
     End Sub
 
     ''' <summary>
-    ''' Weeks are matched on month number alone. The count is at least 1 for a date taken from the
+    ''' Weeks are matched on month and year. The count is at least 1 for a date taken from the
     ''' table itself.
     ''' </summary>
     Private Function CountSoThang(ByVal dtKeHoachTuan As DataTable, ByVal Tu_ngay As Date) As Integer
         'Đếm số tuần có trong 1 tháng
         Dim rt As Integer = 0
         For idx As Integer = 0 To dtKeHoachTuan.Rows.Count - 1 Step 1
-            If Convert.ToDateTime(dtKeHoachTuan.Rows(idx).Item("Tu_ngay").ToString()).Month = Tu_ngay.Month Then
+            If Convert.ToDateTime(dtKeHoachTuan.Rows(idx).Item("Tu_ngay").ToString()).ToString("MM/yyyy") = Tu_ngay.ToString("MM/yyyy") Then
                 rt += 1
             End If
         Next
