@@ -92,7 +92,7 @@ Partial Class rptThongKeSoLuongCaThiCanBoCoiThi_PRITELIX
         Me.Noi_dung_thong_ke.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumRecordNumber()")})
         Me.Noi_dung_thong_ke.Multiline = True
         Me.Noi_dung_thong_ke.Name = "Noi_dung_thong_ke"
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.Noi_dung_thong_ke.Summary = XrSummary1
         resources.ApplyResources(Me.Noi_dung_thong_ke, "Noi_dung_thong_ke")
         '
