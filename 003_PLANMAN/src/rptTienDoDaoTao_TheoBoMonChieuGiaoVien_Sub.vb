@@ -107,7 +107,7 @@ Public Class rptTienDoDaoTao_TheoBoMonChieuGiaoVien_Sub
                     strMonth = vItem.Text
                     ' Spans the month header over its weeks. For example, 4 weeks in one month at
                     ' 50 each gives a width of 200.
-                    vItem.WidthF = WidthTotal * CountSoThang(dtKeHoachTuan, Convert.ToDateTime(dtKeHoachTuan.Rows(i)("Tu_ngay").ToString))
+                    vItem.WidthF = WidthTotal * CountSoTuanLienTiep(dtKeHoachTuan, i)
                     vItem.Borders = BorderSide.Left Or BorderSide.Top Or BorderSide.Bottom
                     vItem.TextAlignment = TextAlignment.MiddleCenter
                 End If
@@ -124,15 +124,15 @@ Public Class rptTienDoDaoTao_TheoBoMonChieuGiaoVien_Sub
     End Sub
 
     ''' <summary>
-    ''' Counts the rows whose Tu_ngay has the same month number as the given date.
+    ''' Counts the consecutive rows from startIndex whose Tu_ngay has the same month and year.
     ''' </summary>
-    Private Function CountSoThang(ByVal dtKeHoachTuan As DataTable, Tu_ngay As DateTime) As Integer
+    Private Function CountSoTuanLienTiep(ByVal dtKeHoachTuan As DataTable, ByVal startIndex As Integer) As Integer
+        Dim thang As String = Convert.ToDateTime(dtKeHoachTuan.Rows(startIndex)("Tu_ngay").ToString).ToString("MM/yyyy")
         Dim itemCount As Integer = 0
 
-        For i As Integer = 0 To dtKeHoachTuan.Rows.Count - 1
-            If Convert.ToDateTime(dtKeHoachTuan.Rows(i)("Tu_ngay").ToString).Month = Tu_ngay.Month Then
-                itemCount = itemCount + 1
-            End If
+        For j As Integer = startIndex To dtKeHoachTuan.Rows.Count - 1
+            If Convert.ToDateTime(dtKeHoachTuan.Rows(j)("Tu_ngay").ToString).ToString("MM/yyyy") <> thang Then Exit For
+            itemCount = itemCount + 1
         Next
 
         Return itemCount
