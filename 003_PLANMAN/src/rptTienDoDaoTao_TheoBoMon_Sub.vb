@@ -122,12 +122,12 @@ Public Class rptTienDoDaoTao_TheoBoMon_Sub
 
     End Sub
     ''' <summary>
-    ''' Counts the week rows whose Tu_ngay has the same month number as Tu_ngay.
+    ''' Counts the week rows whose Tu_ngay has the same month and year as Tu_ngay.
     ''' </summary>
     Private Function CountSoThang(dtKeHoachTuan As DataTable, Tu_ngay As Date) As Integer
         Dim count As Integer = 0
         For i As Integer = 0 To dtKeHoachTuan.Rows.Count - 1
-            If Convert.ToDateTime(dtKeHoachTuan.Rows(i)("Tu_ngay").ToString).Month = Tu_ngay.Month Then
+            If Convert.ToDateTime(dtKeHoachTuan.Rows(i)("Tu_ngay").ToString).Month = Tu_ngay.Month AndAlso Convert.ToDateTime(dtKeHoachTuan.Rows(i)("Tu_ngay").ToString).Year = Tu_ngay.Year Then
                 count += 1
             End If
         Next
