@@ -1,3 +1,5 @@
+Imports DevExpress.XtraReports.UI
+
 Public Class rptVELVORIA_BangPhanCongCanBoCoiThi
     ''' <summary>
     ''' DataSource is set first because every binding below reads Me.DataSource.
@@ -11,6 +13,9 @@ Public Class rptVELVORIA_BangPhanCongCanBoCoiThi
         If gOptionSettingReport.ActiveDetail = True And gOptionSettingReport.HighDetail <> XrTable2.HeightF Then
             XrTable2.HeightF = gOptionSettingReport.HighDetail
         End If
+        For Each c As XRControl In New XRControl() {So_phong, Ten_lop_hp, Ten_lop, Si_so_da_chia, Ten_mon, Ten_khoa, Giao_vien1, Giao_vien2, Tieu_de1, Tieu_de2, Tieu_de3, Tieu_de_ten_bo, Tieu_de_ten_truong, Tieu_de_noi_ky, Tieu_de_chuc_danh1, Tieu_de_nguoi_ky1}
+            c.DataBindings.Clear()
+        Next
         ' Thu stays unbound; its record number restarts on each page. Column names must match the
         ' table, including Ten_lop_hps and Ten_lops.
         So_phong.DataBindings.Add("Text", Me.DataSource, "So_phong")
