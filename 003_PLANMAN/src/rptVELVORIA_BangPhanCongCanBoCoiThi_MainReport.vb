@@ -28,7 +28,7 @@ Public Class rptVELVORIA_BangPhanCongCanBoCoiThi_MainReport
             Dim rpt As rptVELVORIA_BangPhanCongCanBoCoiThi = XrSubreport1.ReportSource
             rpt.Binding(dtData)
         Catch ex As Exception
-
+            e.Cancel = True
         End Try
 
 
