@@ -31,7 +31,8 @@ Public Class rptVELVORIA_ChuongTrinhDaoTaoTheoKy_MainReport
             rpt = CType(XrSubreport1.ReportSource, rptVELVORIA_ChuongTrinhDaoTaoTheoKy)
             rpt.Binding(dt)
         Catch ex As Exception
-
+            ' No table could be bound for this row; skip the subreport rather than reprint the previous row's data.
+            e.Cancel = True
         End Try
 
     End Sub
