@@ -157,6 +157,7 @@ Public Class treeViewLopTinChi_TheoBoMon
         Next
         FillCombo(cmbDotHoc, mdtDot)
         mLoader = True
+        Call cmbDotHoc_SelectedIndexChanged(Nothing, Nothing)
     End Sub
 
     Private Sub LoadData()
@@ -181,11 +182,11 @@ Public Class treeViewLopTinChi_TheoBoMon
             dv = Me.DataLopTinChi.DefaultView
             stText = "1=1"
             If txtMaMon.Text <> String.Empty Then
-                stText = stText & " AND Ky_hieu='" & txtMaMon.Text & "'"
+                stText = stText & " AND Ky_hieu='" & Replace(txtMaMon.Text, "'", "''") & "'"
             End If
 
             If txtTenMon.Text <> String.Empty Then
-                stText = stText & " AND Ten_mon='" & txtTenMon.Text & "'"
+                stText = stText & " AND Ten_mon='" & Replace(txtTenMon.Text, "'", "''") & "'"
             End If
 
             If stText <> "1=1" Then
@@ -211,11 +212,11 @@ Public Class treeViewLopTinChi_TheoBoMon
             If txtMaMon.Text <> String.Empty Then
                 ' The department lookup above uses exact matches. The list uses trimmed "contains"
                 ' matches.
-                stText = stText & " AND Ky_hieu LIKE '%" & txtMaMon.Text.Trim & "%'"
+                stText = stText & " AND Ky_hieu LIKE '%" & EscapeLike(txtMaMon.Text.Trim) & "%'"
             End If
 
             If txtTenMon.Text <> String.Empty Then
-                stText = stText & " AND Ten_mon LIKE '%" & txtTenMon.Text.Trim & "%'"
+                stText = stText & " AND Ten_mon LIKE '%" & EscapeLike(txtTenMon.Text.Trim) & "%'"
             End If
 
             dv.RowFilter = stText
@@ -236,6 +237,21 @@ Public Class treeViewLopTinChi_TheoBoMon
         End Try
 
     End Sub
+
+    Private Function EscapeLike(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each ch As Char In value
+            Select Case ch
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(ch).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(ch)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
 
     Private Sub AddSuggest()
         Dim oColl As New Windows.Forms.AutoCompleteStringCollection
@@ -311,12 +327,13 @@ Public Class treeViewLopTinChi_TheoBoMon
         Try
             If Me.mLoader Then
                 ' Assigning Text to an Integer converts it. Non-numeric text throws, and the Catch
-                ' swallows it.
+                ' reports it.
                 Me.mHoc_ky = cmbHocKy.Text
                 Me.mNam_hoc = cmbNamHoc.Text
                 Me.FillComboDot()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
