@@ -357,14 +357,14 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Sub UpdateTietDaXep(ByVal sk As Su_kienModel)
-        ' Sessions are grouped by Buoi_so alone. Each counted session adds the period total
+        ' Sessions are grouped by sk's credit class. Each counted session adds the period total
         ' computed from its own weeks and dates.
-        Dim listSu_kien = mListSuKien.Where(Function(x) x.Buoi_so = sk.Buoi_so).OrderBy(Function(x) x.Buoi_so).ToList
+        Dim listSu_kien = mListSuKien.Where(Function(x) x.ID_lop_tc = sk.ID_lop_tc).OrderBy(Function(x) x.Buoi_so).ToList
         Dim so_tiet_cua_khoang_thoi_gian_nay = 0
         Dim so_tiet_bi_nghi = 0
         Dim so_tiet_khong_phai_xep_cua_khoang_nay = 0
