@@ -67,7 +67,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                 Next
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -441,7 +441,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
             End If
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
             ' Finally closes the wait form whether the export succeeds, fails or is cancelled.
             SplashScreenManager.CloseForm(False)
