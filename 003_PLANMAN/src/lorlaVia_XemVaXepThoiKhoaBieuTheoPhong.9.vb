@@ -13,8 +13,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
 #Region " Update Sự kiện theo Combobox "
     ''' <summary>
     ''' Runs for every grid cell edit, so each change is checked against the screen lock, the row
-    ''' lock and the check-in log before any branch saves it. Any exception is caught and dropped
-    ''' without a message, leaving the list and the database in whatever state they had reached.
+    ''' lock and the check-in log before any branch saves it. Any exception is caught and its
+    ''' message is shown, leaving the list and the database in whatever state they had reached.
     ''' </summary>
     Private Sub crdSuKien_CellValueChanged(sender As Object, e As CellValueChangedEventArgs) Handles grvSuKien.CellValueChanged
         Try
@@ -255,7 +255,7 @@ finish:
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
         End Try
     End Sub
@@ -351,6 +351,9 @@ finish:
             Dim denNam As Integer = sk.Den_nam
             Dim tuNgay As DateTime = sk.Tu_ngay
             Dim denNgay As DateTime = sk.Den_ngay
+            Dim tuTuanTrongDot As Integer = sk.Tu_tuan_trong_dot
+            Dim denTuanTrongDot As Integer = sk.Den_tuan_trong_dot
+            Dim soTiet As Integer = sk.So_tiet
 
             sk.Tu_tuan = Tu_tuan
             sk.Den_tuan = Den_tuan
@@ -362,8 +365,8 @@ finish:
             sk.Tu_ngay = ngayHoc
             sk.Den_ngay = ngayBatDau
             sk.So_tiet = So_tiet
-            ' On a clash the weeks, years and dates are put back before returning, so mListSuKien
-            ' matches what is stored.
+            ' On a clash the weeks, years, dates and period count are put back before returning,
+            ' so mListSuKien matches what is stored.
             If isTrungLichGiaoVien(sk, sk.Thu, sk.Tiet, sk.Tu_ngay, sk.Den_ngay) = True Then
 
                 sk.Tu_tuan = tuTuan
@@ -372,6 +375,9 @@ finish:
                 sk.Den_nam = denNam
                 sk.Tu_ngay = tuNgay
                 sk.Den_ngay = denNgay
+                sk.Tu_tuan_trong_dot = tuTuanTrongDot
+                sk.Den_tuan_trong_dot = denTuanTrongDot
+                sk.So_tiet = soTiet
 
                 Return "Giáo viên " & sk.Ho_ten & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
@@ -383,6 +389,9 @@ finish:
                 sk.Den_nam = denNam
                 sk.Tu_ngay = tuNgay
                 sk.Den_ngay = denNgay
+                sk.Tu_tuan_trong_dot = tuTuanTrongDot
+                sk.Den_tuan_trong_dot = denTuanTrongDot
+                sk.So_tiet = soTiet
 
                 Return "Phòng học " & sk.So_phong & " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
             End If
