@@ -230,7 +230,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                     If IsNumeric(grvSuKien.GetFocusedDataRow.Item("So_tiet_da_xep")) Then
                         UpdateTietDaXep(objSuKienIdx)
                     End If
-                    LoadLichGiaoVien(GetTuanThuByID_kh(mID_kh_tuan), objSuKienIdx.ID_cb)
+                    LoadLichGiaoVien(GetTuanThuByID_kh(mID_kh_tuan), objSklResult.ID_cb)
                 End If
                 If grvSuKien.FocusedColumn.FieldName = "So_phong" Then
                     If Locked Then
@@ -251,7 +251,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                     mListSuKienThayDoi.Add(objSklResult)
                     grvSuKien.SetFocusedRowCellValue("So_phong", objSuKienIdx.So_phong)
                     grvSuKien.SetFocusedRowCellValue("ID_phong", objSuKienIdx.ID_phong)
-                    LoadLichPhongHoc(GetTuanThuByID_kh(mID_kh_tuan), objSuKienIdx.ID_phong)
+                    LoadLichPhongHoc(GetTuanThuByID_kh(mID_kh_tuan), objSklResult.ID_phong)
                 End If
                 If grvSuKien.FocusedColumn.FieldName = "Thu" Then
                     If Locked Then
@@ -301,14 +301,14 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
     End Sub
     ''' <summary>
     ''' Recounts the periods already placed for the session's class. Only sessions marked isXep with
-    ''' a positive day, period, first week and last week are counted, so an unplaced session (day or
+    ''' a day and period of 0 or more and a positive first week and last week are counted, so an unplaced session (day or
     ''' period -1, weeks 0) adds nothing.
     ''' </summary>
     Private Sub UpdateTietDaXep(ByVal sk As ESS.Bussines.Su_kienModel)
         Dim ListSuKienOnTKB As List(Of ESS.Bussines.Su_kienModel) = (From x In mListSuKien Where x.isXep = True And
                                                                                    x.ID_lop_tc = sk.ID_lop_tc And
-                                                                                  x.Thu > 0 And
-                                                                                  x.Tiet > 0 And
+                                                                                  x.Thu >= 0 And
+                                                                                  x.Tiet >= 0 And
                                                                                   x.Tu_tuan > 0 And
                                                                                   x.Den_tuan > 0 Order By x.Buoi_so).ToList
         Dim SoTietChuan As Integer = 0
