@@ -23,13 +23,13 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 Exit Sub
             End If
             If Windows.Forms.DialogResult.Yes = MessageBox.Show("Bạn có muốn tạo thêm buổi học cho lớp tín chỉ này ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Information) Then
-                ' InputBox returns text, so a non-numeric entry throws here and the empty Catch
-                ' ends the handler without adding anything. Zero or a negative count skips the
+                ' InputBox returns text, so a non-numeric entry throws here and the Catch shows
+                ' the error and ends the handler without adding anything. Zero or a negative count skips the
                 ' loop but still reloads the lists.
                 Dim So_Buoi_Them As Integer = InputBox("Nhập số lượng sự kiện muốn thêm", "Nhập số lượng", "1")
                 For i As Integer = 0 To So_Buoi_Them - 1
                     ' The clicked session (mID) is the template for every new one. If no session
-                    ' has that ID, Pro_sk is Nothing and the next line throws into the silent
+                    ' has that ID, Pro_sk is Nothing and the next line throws into the
                     ' Catch.
                     Dim Pro_sk As Su_kienModel = (From z In mListSuKien Where z.ID = mID).FirstOrDefault
                     Dim dstuan = (From x In mListSuKien Where x.ID_lop_tc = Pro_sk.ID_lop_tc).ToList
@@ -63,7 +63,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 LoadLich()
             End If
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -110,7 +110,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 
             End If
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -204,6 +204,10 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 
     Private Sub btnKhoaLich_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnKhoaLich.ItemClick
         Try
+            If mQuyen.Sua = False Then
+                mdlMsg.Thongbao("Bạn chưa được phân quyền chức năng này", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
             ' ToTable works on a copy, so removing unticked rows below does not touch the grid's
             ' data.
             Dim dt As DataTable = CType(grvSuKien.DataSource, DataView).ToTable()
@@ -230,6 +234,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 MessageBox.Show("Bạn chưa chọn sự kiện nào!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -295,6 +300,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                             grcSuKien.ExportToXlsx(filetemp)
 
                             workbooki.LoadFromFile(filetemp)
+                            File.Delete(filetemp)
                             Dim s As Worksheet = workbooki.Worksheets(0)
                             s.Name = "Giao diện xem"
                             workbook.Worksheets.AddCopy(s)
