@@ -118,7 +118,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                             ' A week dropped on a start column replaces the start week and keeps
                             ' the end. A week dropped on an end column does the reverse. Any other
                             ' column is refused.
-                            If "Tu_nam,Tu_tuan,Tu_ngay".Split(",").Contains(hitInfo.Column.FieldName) Then
+                            If hitInfo.Column IsNot Nothing AndAlso "Tu_nam,Tu_tuan,Tu_ngay".Split(",").Contains(hitInfo.Column.FieldName) Then
                                 If ID_su_kien > 0 Then
                                     Dim sk_thay_doi As Su_kienModel = mListSuKien.Where(Function(x) x.ID = ID_su_kien).FirstOrDefault
                                     Dim sk_add As Su_kienModel = sk_thay_doi.Copy
@@ -139,7 +139,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                                         End If
                                     End If
                                 End If
-                            ElseIf "Den_nam,Den_tuan,Den_ngay".Split(",").Contains(hitInfo.Column.FieldName) Then
+                            ElseIf hitInfo.Column IsNot Nothing AndAlso "Den_nam,Den_tuan,Den_ngay".Split(",").Contains(hitInfo.Column.FieldName) Then
                                 If ID_su_kien > 0 Then
                                     Dim sk_thay_doi As Su_kienModel = mListSuKien.Where(Function(x) x.ID = ID_su_kien).FirstOrDefault
                                     Dim sk_add As Su_kienModel = sk_thay_doi.Copy
@@ -244,7 +244,9 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 ' read them.
                 crdSuKien_FocusedRowChanged(Nothing, Nothing)
             End If
-        Catch
+        Catch ex As Exception
+            loader = True
+            MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
         End Try
     End Sub
@@ -359,6 +361,9 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 
             Dim tu_ngay_backup As Date = sk_thay_doi.Tu_ngay
             Dim den_ngay_backup As Date = sk_thay_doi.Den_ngay
+            Dim tu_tuan_trong_dot_backup As Integer = sk_thay_doi.Tu_tuan_trong_dot
+            Dim den_tuan_trong_dot_backup As Integer = sk_thay_doi.Den_tuan_trong_dot
+            Dim so_tiet_backup As Integer = sk_thay_doi.So_tiet
 
             sk_thay_doi.Tu_tuan = Tu_tuan
             sk_thay_doi.Den_tuan = Den_tuan
@@ -387,6 +392,10 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 sk_thay_doi.Tu_ngay = tu_ngay_backup
                 sk_thay_doi.Den_ngay = den_ngay_backup
 
+                sk_thay_doi.Tu_tuan_trong_dot = tu_tuan_trong_dot_backup
+                sk_thay_doi.Den_tuan_trong_dot = den_tuan_trong_dot_backup
+                sk_thay_doi.So_tiet = so_tiet_backup
+
                 Return "Giáo viên " + sk_thay_doi.Ho_ten + " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
 
             End If
@@ -400,6 +409,10 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 
                 sk_thay_doi.Tu_ngay = tu_ngay_backup
                 sk_thay_doi.Den_ngay = den_ngay_backup
+
+                sk_thay_doi.Tu_tuan_trong_dot = tu_tuan_trong_dot_backup
+                sk_thay_doi.Den_tuan_trong_dot = den_tuan_trong_dot_backup
+                sk_thay_doi.So_tiet = so_tiet_backup
 
                 Return "Phòng học " + sk_thay_doi.So_phong + " trùng lịch lớp khác từ tuần " & Tu_tuan & " đến tuần " & Den_tuan
 
