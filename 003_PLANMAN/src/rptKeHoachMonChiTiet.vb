@@ -915,6 +915,8 @@ Public Class rptKeHoachMonChiTiet
         Me.sLT.DataBindings.Add("Text", Me.DataSource, "Ly_thuyet")
         Me.sTH.DataBindings.Add("Text", Me.DataSource, "Thuc_hanh")
         Me.sSo_top.DataBindings.Add("Text", Me.DataSource, "So_top")
+        Me.ssLT.DataBindings.Add("Text", Me.DataSource, "Ly_thuyet")
+        AddSumReport(ssLT)
         Me.ssTH.DataBindings.Add("Text", Me.DataSource, "Thuc_hanh")
         Me.ssSo_top.DataBindings.Add("Text", Me.DataSource, "So_top")
         Me.sumReport.DataBindings.Add("Text", Me.DataSource, "Tong_tiet")
@@ -925,16 +927,16 @@ Public Class rptKeHoachMonChiTiet
         ' With no unit name, the cell gets no summary, which matches XrTable3 being hidden.
         If Ten_Don_vi.Text.ToString() <> "" Then
             Dim summary As Object = New XRSummary()
-            ' The week totals use Count, not Sum, running over the whole report.
-            summary.Func = SummaryFunc.Count
+            ' The week totals use Sum, running over the whole report.
+            summary.Func = SummaryFunc.Sum
             summary.Running = SummaryRunning.Report
             cell.Summary = summary
         End If
     End Sub
     Private Sub AddSum(cell As XRTableCell)
         Dim summary As Object = New XRSummary()
-        ' Count, running per group, so it restarts for each class.
-        summary.Func = SummaryFunc.Count
+        ' Sum, running per group, so it restarts for each class.
+        summary.Func = SummaryFunc.Sum
         summary.Running = SummaryRunning.Group
         cell.Summary = summary
     End Sub
