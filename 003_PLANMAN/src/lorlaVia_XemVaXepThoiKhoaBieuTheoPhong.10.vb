@@ -419,8 +419,8 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                         ' example, Thus "2,4", weeks 10-10, against Thu 2, weeks 5-12, subtracts
                         ' 3.
                         If drNghi("Thus").ToString.Split(",").Contains(item.Thu) And
-                            drNghi("Tu_tuan") <= item.Den_tuan And
-                            drNghi("Den_tuan") >= item.Tu_tuan Then
+                            If(item.Tu_tuan <= item.Den_tuan, drNghi("Tu_tuan") <= item.Den_tuan And drNghi("Den_tuan") >= item.Tu_tuan,
+                               drNghi("Tu_tuan") <= item.Den_tuan Or drNghi("Den_tuan") >= item.Tu_tuan) Then
                             so_tiet_bi_nghi += item.So_tiet
                         End If
                     End If
