@@ -258,6 +258,7 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
             If rowSource IsNot Nothing AndAlso dtSource IsNot Nothing AndAlso rowSource.Table IsNot dtSource Then
                 If rowSource.Table.TableName.ToLower = "dtgiaovien" Then
                     Dim info2 As GridHitInfo = grvTKB.CalcHitInfo(grdDestination.PointToClient(New System.Drawing.Point(e.X, e.Y)))
+                    If info2.Column Is Nothing Then Exit Sub
                     'Thả phát phát 1 lần là đã xếp được'
                     Dim rowHandle = info2.RowHandle
                     Dim TietDrop As Integer = Iif(IsNumeric(grvTKB.GetRowCellValue(rowHandle, "TietID")), grvTKB.GetRowCellValue(rowHandle, "TietID"), 0)
