@@ -437,6 +437,98 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
+    ' Screen 203's "Xếp lịch theo phòng" (lorlaVia_XemVaXepThoiKhoaBieuTheoPhong) on the credit class's period, weeks 1 to
+    ' lastWeek, as the button opens it, with its session focused.
+    Friend Shared Function OpenTheoPhong(tc As Integer(), week1 As Integer, lastWeek As Integer) As lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
+        Dim frm As New lorlaVia_XemVaXepThoiKhoaBieuTheoPhong(New ESS.Bussines.ThoiKhoaBieu_SYVEREL(tc(0), 2030, 2030, 1, lastWeek, 1, False), Nothing, 0, week1)
+        frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tu_nam = 2030 : frm.Den_nam = 2030
+        frm.Tuan_thu = 1 : frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = lastWeek : frm.Quyen = mdlCommon.CheckQuyen(70102)
+        frm.Show()
+        Dim v = frm.grvSuKien
+        v.FocusedRowHandle = -1
+        v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).First(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
+        Return frm
+    End Function
+
+    ' Its split at the session's last week leaves nothing to split off and is refused; at week 2 the session keeps weeks 1-2
+    ' and a new one takes week 3.
+    <Fact>
+    Public Sub XepLichTheoPhong_SplittingASessionAtItsLastWeekIsRefused()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & ids(0) & ", 3, '2030-09-17', '2030-09-23')")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_tuan = 3, Den_ngay = '2030-09-23' WHERE ID_lop_tc = " & tc(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim week = "3"
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim t = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                              If t IsNot Nothing Then t.Text = week
+                                                              Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) "Yes,OK".Split(","c).Contains(x.Text.Replace("&", "")))
+                                                              If b IsNot Nothing Then b.PerformClick()
+                                                              Return b IsNot Nothing
+                                                          End Function), frm = OpenTheoPhong(tc, ids(1), 3)
+                frm.btnMnNgatSuKien.PerformClick()
+                Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
+                week = "2"
+                frm.btnMnNgatSuKien.PerformClick()
+                Dim rows = Connect.SelectTable("SELECT Tu_tuan, Den_tuan FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY Tu_tuan").Rows.Cast(Of DataRow)()
+                Assert.Equal({"1-2", "3-3"}, rows.Select(Function(r) r(0) & "-" & r(1)))
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    ' Its week or period-count edit refused for a clash (its lecturer teaches another class at that time in weeks 1-2)
+    ' leaves the session in memory as it was, where the next save would take it from.
+    <Fact>
+    Public Sub XepLichTheoPhong_ARefusedWeekOrPeriodChangeLeavesTheSessionAsItWas()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_tuan = 1, Den_ngay = '2030-09-04' WHERE ID_lop_tc = " & tc(3))
+        Dim other = AddClassInTheRoom(ids, tc, 1, 1, 2, "2030-09-03", "2030-09-11")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & Guid.NewGuid().ToString() & "', ID_phong = NULL WHERE ID_lop_tc IN (" & tc(3) & ", " & other(1) & ")")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_phong = " & tc(4) & " WHERE ID_lop_tc = " & tc(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(), frm = OpenTheoPhong(tc, ids(1), 2)
+                Dim sk = frm.grvSuKien
+                Dim s = frm.mListSuKien.Single(Function(x) x.ID_lop_tc = tc(3))
+                sk.SetRowCellValue(sk.FocusedRowHandle, "Den_tuan", 2)
+                Assert.Equal("1 1", s.Den_tuan & " " & s.Den_tuan_trong_dot)
+                sk.SetRowCellValue(sk.FocusedRowHandle, "So_tiet", 4)
+                Assert.Equal(3, s.So_tiet)
+                Assert.Equal(2, answer.Seen.Count)
+            End Using
+        Finally
+            DropXepLich(ids, tc, other)
+        End Try
+    End Sub
+
+    ' Its Delete on a session's day unplaces it, and the class's periods are counted again from the class's own placed
+    ' sessions (here 3 periods over weeks 1-2), not with those of another class of the period.
+    <Fact>
+    Public Sub XepLichTheoPhong_DeletingADayRecountsTheClassFromItsOwnSessions()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (" & tc(3) & ", 3, 5, 2, 2, 2, 2030, 2030, '2030-09-10', '2030-09-16')")
+        Dim other = AddClassInTheRoom(ids, tc, 3, 1, 2, "2030-09-05", "2030-09-12")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(), frm = OpenTheoPhong(tc, ids(1), 2)
+                Dim v = frm.grvSuKien
+                v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Tiet")) = "6-7")
+                v.FocusedColumn = v.Columns("Thu")
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcSuKien, {New KeyEventArgs(Keys.Delete)})
+                Assert.Equal({6, 6}, Enumerable.Range(0, v.DataRowCount).Where(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3)).Select(Function(i) CInt(v.GetRowCellValue(i, "So_tiet_da_xep"))))
+            End Using
+        Finally
+            DropXepLich(ids, tc, other)
+        End Try
+    End Sub
+
     ' Screen 203's "Xếp lịch theo phạm vi" (lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi) on the credit class's period, weeks 1
     ' to lastWeek, as the button opens it.
     Private Shared Function OpenPhamVi(tc As Integer(), week1 As Integer, lastWeek As Integer) As lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
