@@ -453,6 +453,40 @@ Public Class TimetableReportTests
         End Try
     End Sub
 
+    ' Its free-room list counts a room free whose only session starts just after the periods typed (period 9, after 1-8).
+    <Fact>
+    Public Sub XepLichTheoPhong_CountsARoomFree_WhoseSessionStartsAfterThePeriodsTyped()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        Dim nha = Ins("INSERT INTO dmToaNha (Ten_nha) VALUES (N'Nhà IN')")
+        Dim tang = Ins("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng IN')")
+        Connect.Execute("UPDATE dmPhongHoc SET ID_nha = " & nha & ", ID_tang = " & tang & " WHERE ID_phong = " & tc(4))
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Tiet = 8 WHERE ID_lop_tc = " & tc(3))
+        Dim texts As List(Of String) = Nothing
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(
+                Function(f)
+                    Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                    If box Is Nothing Then Return False
+                    box.Text = If(f.Controls.OfType(Of Label)().Any(Function(l) l.Text.Contains("ngày")), "2030/09/03-2030/09/16", "1-8")
+                    f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                    Return True
+                End Function), frm = TimetableScreenTests.OpenTheoPhong(tc, ids(1), 2)
+                frm.luTu_tuan.EditValue = 1 : frm.luDen_tuan.EditValue = 2
+                frm.btnInDanhSachPhongTrong.PerformClick()
+                texts = TimetableGridTests.ReportTexts()
+            End Using
+            Assert.Equal({"Nhà IN", "Tầng IN", "1"}, texts.SkipWhile(Function(t) t <> "Nhà IN").Take(3))
+        Finally
+            Connect.Execute("UPDATE dmPhongHoc SET ID_nha = NULL, ID_tang = NULL WHERE ID_phong = " & tc(4))
+            Connect.Execute("DELETE FROM dmTang WHERE ID_tang = " & tang)
+            Connect.Execute("DELETE FROM dmToaNha WHERE ID_nha = " & nha)
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub XepLichTheoPhong_PrintsTheFreeRoomsOfEachFloorInTheDatesAndPeriodsTyped()
         Dim ids = TimetableGridTests.MakePlan(2030)
