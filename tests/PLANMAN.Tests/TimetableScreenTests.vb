@@ -450,6 +450,31 @@ Public Class TimetableScreenTests
         Return frm
     End Function
 
+    ' Its timetable of the room ticked, for weeks 1-2, shows the class's session, which starts after week 1 begins.
+    <Fact>
+    Public Sub XepLichTheoPhong_ShowsInTheRoomASessionStartingWithinTheWeeksChosen()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("INSERT INTO dmGioHoc (Tiet, Ca, Gio_bat_dau) VALUES (0, 0, N'TKB-P'), (1, 0, N'TKB-P'), (2, 0, N'TKB-P')")
+        CacheConnect.ClearCache() ' the room list is read with a cache
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(), frm = OpenTheoPhong(tc, ids(1), 2)
+                frm.luTu_tuan.EditValue = 1 : frm.luDen_tuan.EditValue = 2
+                frm.ActiveControl = frm.luPID_phong
+                Dim p = frm.luPID_phong.Properties.View
+                p.SelectRow(Enumerable.Range(0, p.DataRowCount).Single(Function(i) CInt(p.GetRowCellValue(i, "ID_phong")) = tc(4)))
+                frm.btnTaiDuLieu.PerformClick()
+                Dim cell = CType(frm.grcTKB.DataSource, DataTable).Select("ThuID = 1 AND TietID = 0")(0)("Phong_" & tc(4) & "_show")
+                Assert.Contains("TKB-TC.1", cell.ToString())
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmGioHoc WHERE Gio_bat_dau = N'TKB-P'")
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
     ' Its split at the session's last week leaves nothing to split off and is refused; at week 2 the session keeps weeks 1-2
     ' and a new one takes week 3.
     <Fact>
