@@ -449,7 +449,7 @@ ELSE
         Dim value = dt.Rows(0)(Filter)
         For Each item As DataRow In dt.Rows
             If Not String.IsNullOrEmpty(item(Filter).ToString()) Then
-                If value > item(Filter) Then
+                If IsDBNull(value) OrElse value > item(Filter) Then
                     value = item(Filter)
                 End If
             End If
@@ -462,7 +462,7 @@ ELSE
         Dim value = _dr(0)(Filter)
         For Each item As DataRow In _dr
             If Not String.IsNullOrEmpty(item(Filter).ToString()) Then
-                If value < item(Filter) Then
+                If IsDBNull(value) OrElse value < item(Filter) Then
                     value = item(Filter)
                 End If
             End If
@@ -474,7 +474,7 @@ ELSE
         Dim value = _dr(0)(Filter)
         For Each item As DataRow In _dr
             If Not String.IsNullOrEmpty(item(Filter).ToString()) Then
-                If value > item(Filter) Then
+                If IsDBNull(value) OrElse value > item(Filter) Then
                     value = item(Filter)
                 End If
             End If
