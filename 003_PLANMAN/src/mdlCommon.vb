@@ -194,6 +194,10 @@ Partial Module mdlCommon
                                         ' Thêm độ dài cho các kiểu dữ liệu có độ dài
                                         If CHARACTER_MAXIMUM_LENGTH > 0 Then
                                             sqlQuery += "(" & CHARACTER_MAXIMUM_LENGTH & ")"
+                                        ElseIf CHARACTER_MAXIMUM_LENGTH = -1 Then
+                                            sqlQuery += "(MAX)"
+                                        ElseIf DATA_TYPE = "DECIMAL" OrElse DATA_TYPE = "NUMERIC" Then
+                                            sqlQuery += "(" & idrRowColumns("NUMERIC_PRECISION").ToString() & "," & idrRowColumns("NUMERIC_SCALE").ToString() & ")"
                                         End If
 
                                         ' Thêm thuộc tính NULL/NOT NULL
