@@ -345,6 +345,7 @@ Public Class treeViewLopTinChi_TheoBoMon
                 Call FillComboDot()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
