@@ -152,6 +152,27 @@ Public Class ClassOpeningReportTests
         End Try
     End Sub
 
+    ' The hospital internship form counts the Monday-to-Sunday weeks that the class's dates touch.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_InternshipFormCountsTheWeeksTheClassSpans()
+        Dim d = Make()
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET Loai_lop = 1 WHERE ID_lop_tc = " & d(1)(3))
+        Try
+            Using answer As New TimetableGridTests.Modals(), frm = Open(d)
+                For Each c In {("2031-09-01", "2031-09-07", "1 tuần, từ ngày 01/09 đến ngày 07/09"),
+                               ("2031-09-04", "2031-09-15", "3 tuần, từ ngày 04/09 đến ngày 15/09")}
+                    Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Tu_ngay = '" & c.Item1 & "', Den_ngay = '" & c.Item2 & "' WHERE ID_lop_tc = " & d(1)(3))
+                    frm.btnMauDangKySinhVienTTBV.PerformClick()
+                    Dim t = Printed()
+                    Assert.True(t.Contains(c.Item3), String.Join(" ¦ ", t))
+                Next
+                Assert.Empty(answer.Seen)
+            End Using
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+
     ' The attendance lists are workbooks of one sheet per ticked class, split into the number of columns typed; the list exports to a workbook.
     <Fact>
     Public Sub MoLopVaPhanPhong_AttendanceListsAndTheListSaveWorkbooks()
