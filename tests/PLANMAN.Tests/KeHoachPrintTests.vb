@@ -377,6 +377,34 @@ Public Class KeHoachPrintTests
         End Try
     End Sub
 
+    ' The year plan printed by field with a class of the level's first year that has no specialisation: that year has
+    ' no field to list, and the next year still shows its field's code and week symbols.
+    <Fact>
+    Public Sub LapKeHoachNam_PrintsBySpecialisation_AfterAYearWithNoField()
+        Const namHoc As String = "2050-2051"
+        Dim plan = NewTerm(namHoc, 2)
+        Dim ids = NewYearPlanClass(namHoc, plan)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Nien_khoa, So_sv, Ra_truong) VALUES (N'KN-LOP0', " & ids(0) & ", 2050, N'2050-2054', 20, 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As List(Of String)
+            Using frm = OpenYearPlan(plan, seen)
+                Dim view = frm.grvDanhSach
+                view.SetRowCellValue(Enumerable.Range(0, view.RowCount).Single(Function(i) CStr(view.GetRowCellValue(i, "Ten_lop")) = "KN-LOP0"), "Chon", True)
+                Using answer = PlanTests.OnModal(seen)
+                    frm.btnInKeHoachTheoNganh.PerformClick()
+                End Using
+                texts = PlanTests.PreviewTexts()
+            End Using
+            Assert.Equal(1, seen.Count)
+            Assert.Contains("KN-MK", texts)
+            Assert.Contains("Ψ", texts)
+        Finally
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            DeleteYearPlanClass(ids, namHoc)
+        End Try
+    End Sub
+
     ' The year plan exported: per level to Excel (the classes by year of study with their week symbols), and the grid
     ' to Excel and to PDF.
     <Fact>
