@@ -31,7 +31,7 @@ Public Class rptBRILERIX_DanhSachDuThiKetThucHocPhan_MainReport
             f = DirectCast(XrSubreport1.ReportSource, rptBRILERIX_DanhSachDuThiKetThucHocPhan)
             f.Binding(dt, isThi_tu_luan)
         Catch ex As Exception
-
+            e.Cancel = True
         End Try
     End Sub
 End Class
