@@ -32,6 +32,7 @@ Public Class rptKetQuaThiLan2_MainReport
             Dim subreport As rptKetQuaThiLan2 = DirectCast(XrSubreport1.ReportSource, rptKetQuaThiLan2)
             subreport.Binding(dictData(strKey))
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 End Class
