@@ -34,7 +34,7 @@ Public Class rptVELVORIA_DanhSachSinhVienDuThiKetThucHocPhan_MainReport
             rpt.Binding(dt)
 
         Catch ex As Exception
-
+            e.Cancel = True
         End Try
     End Sub
 End Class
