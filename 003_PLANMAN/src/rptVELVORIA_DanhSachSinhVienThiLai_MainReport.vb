@@ -36,7 +36,7 @@ Public Class rptVELVORIA_DanhSachSinhVienThiLai_MainReport
             rpt.Binding(dt)
 
         Catch ex As Exception
-
+            e.Cancel = True
         End Try
     End Sub
 End Class
