@@ -129,9 +129,12 @@ Partial Public Class rptPlan_TKB_ToanTruong
 #End Region
     ''' <summary>
     ''' The row counter belongs to the report instance and starts at 0, so the first detail row
-    ''' prints 1. Nothing in this class resets it between document builds.
+    ''' prints 1. It is reset each time the document is built.
     ''' </summary>
     Dim count As Integer = 0
+    Private Sub rptPlan_TKB_ToanTruong_BeforePrint(sender As Object, e As Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        count = 0
+    End Sub
     ''' <summary>
     ''' This runs once per detail row as it prints, and it numbers the rows in print order.
     ''' </summary>
