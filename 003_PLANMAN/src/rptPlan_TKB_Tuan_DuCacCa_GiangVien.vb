@@ -80,4 +80,8 @@ Public Class rptPlan_TKB_Tuan_DuCacCa_GiangVien
         count = count + 1
         STT.Text = count
     End Sub
+
+    Private Sub rptPlan_TKB_Tuan_DuCacCa_GiangVien_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        count = 0
+    End Sub
 End Class
