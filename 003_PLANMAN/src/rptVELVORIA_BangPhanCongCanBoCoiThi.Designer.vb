@@ -102,7 +102,7 @@ Partial Class rptVELVORIA_BangPhanCongCanBoCoiThi
         '
         Me.Thu.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumRecordNumber()")})
         Me.Thu.Name = "Thu"
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.Thu.Summary = XrSummary1
         resources.ApplyResources(Me.Thu, "Thu")
         '

@@ -16,7 +16,7 @@ Public Class rptVELVORIA_BangPhanCongCanBoCoiThi
         For Each c As XRControl In New XRControl() {So_phong, Ten_lop_hp, Ten_lop, Si_so_da_chia, Ten_mon, Ten_khoa, Giao_vien1, Giao_vien2, Tieu_de1, Tieu_de2, Tieu_de3, Tieu_de_ten_bo, Tieu_de_ten_truong, Tieu_de_noi_ky, Tieu_de_chuc_danh1, Tieu_de_nguoi_ky1}
             c.DataBindings.Clear()
         Next
-        ' Thu stays unbound; its record number restarts on each page. Column names must match the
+        ' Thu stays unbound; its record number runs on across pages. Column names must match the
         ' table, including Ten_lop_hps and Ten_lops.
         So_phong.DataBindings.Add("Text", Me.DataSource, "So_phong")
         Ten_lop_hp.DataBindings.Add("Text", Me.DataSource, "Ten_lop_hps")
