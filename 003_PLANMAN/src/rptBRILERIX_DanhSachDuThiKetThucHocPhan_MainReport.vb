@@ -24,7 +24,7 @@ Public Class rptBRILERIX_DanhSachDuThiKetThucHocPhan_MainReport
             If Me.Key.Text.Length > 0 Then
                 keyValue = Me.Key.Text
             End If
-            ' An empty or unknown key throws here, and the catch skips rebinding.
+            ' An empty or unknown key throws here, and the catch skips this row's subreport.
             Dim dt = dictData(keyValue)
 
             Dim f As rptBRILERIX_DanhSachDuThiKetThucHocPhan
