@@ -32,7 +32,7 @@ Public Class rptBienBanXacNhanCanBoCoiThi_MainReport
             Dim report = CType(XrSubreport1.ReportSource, rptBienBanXacNhanCanBoCoiThi)
             report.Binding(dictData(Key1))
         Catch ex As Exception
-
+            e.Cancel = True
         End Try
     End Sub
 End Class
