@@ -74,6 +74,40 @@ Public Class TimetableReportTests
             End Sub)
     End Sub
 
+    ' A report that builds its document again (page setup changed or rebuilt in the preview) numbers its rows from 1 again.
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_NumbersTheWeeksRowsFrom1_WhenItsReportIsBuiltAgain()
+        OnWeekWithSession(
+            Sub(frm)
+                For Each pr In {Tuple.Create(0, "TKB-L1"), Tuple.Create(2, "P-IN1")}
+                    frm.TabControl1.SelectedIndex = pr.Item1
+                    ClickOn(frm.TabControl1)
+                    Using shown As New TimetableGridTests.Modals()
+                        frm.InTheoMẫuTKBMớiToolStripMenuItem.PerformClick()
+                        Assert.Empty(shown.Seen)
+                    End Using
+                    Dim f = Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last()
+                    Dim report = CType(f.GetType().GetField("report", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraReports.UI.XtraReport)
+                    f.Close()
+                    report.CreateDocument()
+                    Dim texts = report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(x) x.Text).ToList()
+                    Assert.Equal("1", texts(texts.IndexOf(pr.Item2) - 1))
+                Next
+            End Sub)
+    End Sub
+
+    ' The class's term by week: its Saturday afternoon cell holds the session label only, no placeholder text.
+    <Fact>
+    Public Sub ThoiKhoaBieuMain_PrintsTheSelectedClassesWholeTermByWeek_WithoutTheDesignersPlaceholder()
+        OnWeekWithSession(
+            Sub(frm)
+                Dim fg = frm.fgLop
+                fg.Select(Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop")) = "TKB-L1"), 1)
+                frm.Print_TKB_CaKy.PerformClick()
+                Assert.DoesNotContain("N23", TimetableGridTests.ReportTexts())
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ThoiKhoaBieuMain_PrintsTheSelectedClassesWholeTermByWeek()
         OnWeekWithSession(
