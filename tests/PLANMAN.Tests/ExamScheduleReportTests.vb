@@ -177,6 +177,27 @@ Public Class ExamScheduleReportTests
         WithSchedule("", Sub(frm, d) Assert.Equal({"XLTGV1", "Giám Thị Một", "Đơn vị XLT", "1"}, Press(frm.btnTongHopSoLuongCanBoCoiThiTheoGio).SkipWhile(Function(x) x <> "XLTGV1").Take(4)))
     End Sub
 
+    ' A day with more supervisors than a page holds: the rows are numbered on across the pages, not from 1 on each.
+    <Fact>
+    Public Sub TongHopSoLuongCanBoCoiThiTheoGio_NumbersTheSupervisorsOnAcrossPages()
+        Dim gio As New DataTable()
+        gio.Columns.Add("Tiet") : gio.Columns.Add("Gio_bat_dau_h")
+        gio.Rows.Add("0", "7h00")
+        Dim cb As New DataTable()
+        For Each c In {"ID_cb", "Ma_cb", "Ho_ten", "Ten_dv", "T.0", "Tong"}
+            cb.Columns.Add(c)
+        Next
+        For i = 1 To 80
+            cb.Rows.Add("", "XLTCB" & i.ToString("00"), "Giám thị " & i, "Đơn vị XLT", "1", "1")
+        Next
+        mdlCommon.AddTieuDe(cb, "Tieu_de1", "THỐNG KÊ TỔNG HỢP CA THI CHO CÁN BỘ COI THI")
+        Dim rpt As New rptThongKeSoLuongCaThiCanBoCoiThi_PRITELIX(cb, gio)
+        rpt.CreateDocument()
+        Assert.True(rpt.Pages.Count > 1)
+        Dim texts = rpt.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(x) x.Text).ToList()
+        Assert.Equal(Enumerable.Range(1, 80).Select(Function(i) i.ToString()), Enumerable.Range(1, 80).Select(Function(i) texts(texts.IndexOf("XLTCB" & i.ToString("00")) - 1)))
+    End Sub
+
     <Fact>
     Public Sub TongHopSoLuongDuThiTheoKhoa_CountsTheFacultysCandidates()
         WithSchedule("", Sub(frm, d)
