@@ -78,10 +78,10 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                 Next
                 Dim lstSuKien As New List(Of ESS.Bussines.Su_kienModel)
                 If tsLocLichHienThiSuKienLopTinChiTheoGiaiDoanSuKien.Checked Then
-                    ' With this toggle on, sessions of any class are shown when their dates fall
-                    ' entirely inside the selected session's dates. Otherwise only this class's
+                    ' With this toggle on, only this class's sessions whose dates fall entirely
+                    ' inside the selected session's dates are shown. Otherwise all of this class's
                     ' sessions are shown.
-                    lstSuKien = mListSuKien.Where(Function(p) p.Tu_ngay >= dTu_ngay And p.Den_ngay <= dDen_ngay).OrderBy(Function(x) x.Buoi_so).ToList
+                    lstSuKien = mListSuKien.Where(Function(p) p.ID_lop_tc = mID_lop_tc And p.Tu_ngay >= dTu_ngay And p.Den_ngay <= dDen_ngay).OrderBy(Function(x) x.Buoi_so).ToList
                 Else
                     lstSuKien = mListSuKien.Where(Function(s) s.ID_lop_tc = mID_lop_tc).OrderBy(Function(x) x.Buoi_so).ToList
                 End If
