@@ -186,7 +186,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                     Dim id_mon As Integer = grvSuKien.GetFocusedRow.Item("ID_mon")
                     Dim SK = If(tsLocLichHienThiTheoSuKien.Checked, (From x In mListSuKien Where x.ID_mon = id_mon And TonTaiTrongGiaiDoan(x.Tu_ngay, x.Den_ngay, tu_ngay, den_ngay)).ToList, (From x In mListSuKien Where x.ID_mon = id_mon).ToList)
                     For Each Sukien In SK
-                        If Not listSuKienCheDoHienThi.Contains(Sukien) Then
+                        If Not listSuKienCheDoHienThi.Contains(Sukien) AndAlso Not listSuKienBuoi.Contains(Sukien) Then
                             listSuKienCheDoHienThi.Add(Sukien)
                         End If
                     Next
