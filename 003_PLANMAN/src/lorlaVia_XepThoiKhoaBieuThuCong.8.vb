@@ -222,6 +222,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             If Not dtrDrag Is Nothing AndAlso Not dtSource Is Nothing AndAlso Not dtrDrag.Table Is dtSource AndAlso (dtrDrag.Table.TableName.ToLower = "dtphonghoc" _
              Or dtrDrag.Table.TableName.ToLower = "dtphonghocmotphong") Then
                 Dim hi As GridHitInfo = grvTKB.CalcHitInfo(CType(grcDanhSach, Control).PointToClient(New Point(e.X, e.Y)))
+                If hi.Column Is Nothing Then Return
                 Dim TenCotDinhGia As String = hi.Column.FieldName.ToString()
                 TenCotDinhGia = TenCotDinhGia.Replace("Thu_", "").Replace("_show", "")
                 Dim Row_Handle As Integer = hi.RowHandle
@@ -258,6 +259,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 
             If Not dtrDrag Is Nothing AndAlso Not dtSource Is Nothing AndAlso Not dtrDrag.Table Is dtSource AndAlso dtrDrag.Table.TableName.ToLower = "dtgiaovien" Then
                 Dim hi As GridHitInfo = grvTKB.CalcHitInfo(CType(grcDanhSach, Control).PointToClient(New Point(e.X, e.Y)))
+                If hi.Column Is Nothing Then Return
                 Dim TenCotDinhGia As String = hi.Column.FieldName.ToString()
                 TenCotDinhGia = TenCotDinhGia.Replace("Thu_", "").Replace("_show", "")
                 Dim Row_Handle As Integer = hi.RowHandle
