@@ -52,10 +52,10 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                             mDen_ngay = grvSuKien.GetRowCellValue(row_handle, "Den_ngay")
                             If ID_su_kien > 0 Then
                                 Dim sk_thay_doi As Su_kienModel = mListSuKien.Where(Function(x) x.ID = ID_su_kien).FirstOrDefault
-                                ' This object is taken before Set_phong_hoc runs. It is the entry
-                                ' that goes into mListSuKienThayDoi.
-                                Dim sk_row_thay_doi As Su_kienModel = sk_thay_doi.Copy
                                 If Not IsNothing(sk_thay_doi) Then
+                                    ' This object is taken before Set_phong_hoc runs. It is the entry
+                                    ' that goes into mListSuKienThayDoi.
+                                    Dim sk_row_thay_doi As Su_kienModel = sk_thay_doi.Copy
                                     'xep phong hoc
                                     Dim lchao As String = isTrungLichPhongHocMessage(sk_thay_doi, dr("ID_phong"), sk_thay_doi.Thu, sk_thay_doi.Tiet, mTu_ngay, mDen_ngay)
                                     ' An empty message means no clash. A clash can be overridden
@@ -87,8 +87,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 
                             If ID_su_kien > 0 Then
                                 Dim sk_thay_doi As Su_kienModel = mListSuKien.Where(Function(x) x.ID = ID_su_kien).FirstOrDefault
-                                Dim sk_row_thay_doi As Su_kienModel = sk_thay_doi.Copy
                                 If Not IsNothing(sk_thay_doi) Then
+                                    Dim sk_row_thay_doi As Su_kienModel = sk_thay_doi.Copy
                                     'xep giao vien
 
                                     Dim lchao As String = isTrungLichGiaoVienMessage(sk_thay_doi, dr("ID_cb"), sk_thay_doi.Thu, sk_thay_doi.Tiet, mTu_ngay, mDen_ngay)
@@ -121,8 +121,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                             If hitInfo.Column IsNot Nothing AndAlso "Tu_nam,Tu_tuan,Tu_ngay".Split(",").Contains(hitInfo.Column.FieldName) Then
                                 If ID_su_kien > 0 Then
                                     Dim sk_thay_doi As Su_kienModel = mListSuKien.Where(Function(x) x.ID = ID_su_kien).FirstOrDefault
-                                    Dim sk_add As Su_kienModel = sk_thay_doi.Copy
                                     If Not IsNothing(sk_thay_doi) Then
+                                        Dim sk_add As Su_kienModel = sk_thay_doi.Copy
                                         Dim str_tb As String = DoiTuan(ID_su_kien, dr("Nam"), sk_thay_doi.Den_nam, dr("Tuan_thu"), sk_thay_doi.Den_tuan, sk_thay_doi.So_tiet)
                                         ' On failure the cells are reset from sk_add, taken before
                                         ' DoiTuan. On success they are taken from sk_thay_doi,
@@ -142,8 +142,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                             ElseIf hitInfo.Column IsNot Nothing AndAlso "Den_nam,Den_tuan,Den_ngay".Split(",").Contains(hitInfo.Column.FieldName) Then
                                 If ID_su_kien > 0 Then
                                     Dim sk_thay_doi As Su_kienModel = mListSuKien.Where(Function(x) x.ID = ID_su_kien).FirstOrDefault
-                                    Dim sk_add As Su_kienModel = sk_thay_doi.Copy
                                     If Not IsNothing(sk_thay_doi) Then
+                                        Dim sk_add As Su_kienModel = sk_thay_doi.Copy
                                         Dim str_tb As String = DoiTuan(ID_su_kien, sk_thay_doi.Tu_nam, dr("Nam"), sk_thay_doi.Tu_tuan, dr("Tuan_thu"), sk_thay_doi.So_tiet)
                                         If ID_su_kien <= 0 Or str_tb <> String.Empty Then
                                             MessageBox.Show(str_tb)
@@ -344,10 +344,10 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
         End If
 
         Dim sk_thay_doi As Su_kienModel = mListSuKien.Where(Function(x) x.ID = ID).FirstOrDefault
-        ' This object holds the values from before the mutations below. It is what gets logged and
-        ' passed to UpdateTietDaXep.
-        Dim sk_row_thay_doi As Su_kienModel = sk_thay_doi.Copy
         If Not IsNothing(sk_thay_doi) Then
+            ' This object holds the values from before the mutations below. It is what gets logged and
+            ' passed to UpdateTietDaXep.
+            Dim sk_row_thay_doi As Su_kienModel = sk_thay_doi.Copy
 
             ' Dates come from the week plan. For weeks 5 to 8, Tu_ngay is week 5's Tu_ngay and
             ' Den_ngay is week 8's Den_ngay.
