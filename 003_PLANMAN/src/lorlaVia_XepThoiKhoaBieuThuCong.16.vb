@@ -151,12 +151,11 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                     sk = mListSuKien.Where(Function(x) x.ID = sk_tach.ID).FirstOrDefault()
                 End If
 
-                ' The snapshot is taken before Thu and Tiet change, so the change log keeps the
-                ' previous slot.
-                Dim sk_old = sk.Copy
-
                 'dữ liệu cũ
                 If Not IsNothing(sk) Then
+                    ' The snapshot is taken before Thu and Tiet change, so the change log keeps the
+                    ' previous slot.
+                    Dim sk_old = sk.Copy
                     Dim oldThu As Integer = sk.Thu
                     Dim oldtiet As Integer = sk.Tiet
                     sk.Thu = Thu
@@ -249,8 +248,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             Dim dataRow As DataRow = grvSuKien.GetFocusedDataRow
             If IsNothing(dataRow) Then Exit Sub
             Dim sk = mListSuKien.Where(Function(x) x.ID = dataRow.Item("ID")).FirstOrDefault()
-            Dim sk_old = sk.Copy
             If Not IsNothing(sk) Then
+                Dim sk_old = sk.Copy
                 ' CellValueChanged is detached so the SetRowCellValue below does not run
                 ' crdSuKien_CellValueChanged. It must stay paired with the AddHandler further
                 ' down.
@@ -286,8 +285,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
             Dim dataRow As DataRow = grvSuKien.GetFocusedDataRow
             If IsNothing(dataRow) Then Exit Sub
             Dim sk = mListSuKien.Where(Function(x) x.ID = dataRow.Item("ID")).FirstOrDefault()
-            Dim sk_old = sk.Copy
             If Not IsNothing(sk) Then
+                Dim sk_old = sk.Copy
                 ' CellValueChanged is detached so the SetRowCellValue below does not run
                 ' crdSuKien_CellValueChanged. It must stay paired with the AddHandler further
                 ' down.
