@@ -324,6 +324,47 @@ Public Class RegistrationStatisticsTests
     End Sub
 
     <Fact>
+    Public Sub ThoiKhoaBieuMain_XepThuCong_DeleteBeforeAnyClickLeavesTheFirstDaysSessionsPlaced()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        ' the class's session: Thứ 2 (day 0), periods 1-3 (shift 0)
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Thu = 0, Ca_hoc = 0 WHERE ID_lop_tc = " & tc(3))
+        Dim keyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            Using frm = TimetableReportTests.OpenPeriod(tc(0))
+                Dim pressed = False
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieu)
+                                                                  If x Is Nothing Then Return False
+                                                                  Dim t As New Timer With {.Interval = 200}
+                                                                  AddHandler t.Tick, Sub()
+                                                                                         If x.IsDisposed OrElse Not x.Visible Then t.Dispose() : Return
+                                                                                         If Not pressed AndAlso TypeOf x.fg.DataSource Is DataView Then
+                                                                                             Dim fg = x.fg
+                                                                                             Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop_tc")) = "TKB-TC.1")
+                                                                                             ' the user moves to the class's row by keyboard (no click on a cell yet) and presses Delete
+                                                                                             fg.Select(r, fg.Cols.IndexOf("Ten_lop_tc"))
+                                                                                             keyDown.Invoke(fg, {New KeyEventArgs(Keys.Delete)})
+                                                                                             pressed = True
+                                                                                         End If
+                                                                                         x.Close()
+                                                                                     End Sub
+                                                                  t.Start()
+                                                                  Return True
+                                                              End Function)
+                    frm.tbnXepLichHoc.PerformClick()
+                    Assert.DoesNotContain(answer.Seen, Function(s) s.StartsWith("Thông báo"))
+                End Using
+                Assert.True(pressed)
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT Thu FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
+        Finally
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ThoiKhoaBieuMain_XepTuDong_PlacesAClassesTwoSessionsOnPeriodsThatDoNotOverlap()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
