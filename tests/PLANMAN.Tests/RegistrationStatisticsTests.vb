@@ -365,6 +365,60 @@ Public Class RegistrationStatisticsTests
     End Sub
 
     <Fact>
+    Public Sub ThoiKhoaBieuMain_XepThuCong_DroppingAClearedSessionOnAPeriodMarksItPlaced()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        ' the class's session as Delete leaves it: no day, period or shift, not placed
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Thu = -1, Tiet = -1, Ca_hoc = -1, Da_xep_lich = 0 WHERE ID_lop_tc = " & tc(3))
+        Dim click = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim dragDrop = GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim field = Function(name As String) GetType(lorlaVia_XepThoiKhoaBieu).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            Using frm = TimetableReportTests.OpenPeriod(tc(0))
+                Dim dropped = False
+                Using answer As New TimetableGridTests.Modals(Function(f)
+                                                                  Dim x = TryCast(f, lorlaVia_XepThoiKhoaBieu)
+                                                                  If x Is Nothing Then Return False
+                                                                  Dim t As New Timer With {.Interval = 200}
+                                                                  AddHandler t.Tick, Sub()
+                                                                                         If x.IsDisposed OrElse Not x.Visible Then t.Dispose() : Return
+                                                                                         If Not dropped AndAlso TypeOf x.fg.DataSource Is DataView Then
+                                                                                             Dim fg = x.fg, lop = x.fgLopTC
+                                                                                             Dim r = Enumerable.Range(fg.Rows.Fixed, fg.Rows.Count - fg.Rows.Fixed).Single(Function(i) CStr(fg(i, "Ten_lop_tc")) = "TKB-TC.1")
+                                                                                             ' the user clicks the class, which lists its session below
+                                                                                             fg.Select(r, fg.Cols.IndexOf("Ten_lop_tc"))
+                                                                                             click.Invoke(fg, {EventArgs.Empty})
+                                                                                             Dim s = lop.Rows.Fixed
+                                                                                             lop.Select(s, 1)
+                                                                                             ' and drags it (the fields fgLopTC's MouseMove sets before DoDragDrop) onto Thứ 3, period 1
+                                                                                             field("ID").SetValue(x, CInt(lop(s, "ID")))
+                                                                                             field("So_tiet").SetValue(x, CInt(lop(s, "So_tiet")))
+                                                                                             field("Identity").SetValue(x, CInt(lop(s, "Identity")))
+                                                                                             field("Drop").SetValue(x, True)
+                                                                                             Dim cell = fg.GetCellRect(r, fg.Cols.IndexOf("3_1_1"), True)
+                                                                                             Dim pt = fg.PointToScreen(New Point(cell.X + cell.Width \ 2, cell.Y + cell.Height \ 2))
+                                                                                             dragDrop.Invoke(fg, {New DragEventArgs(New DataObject(""), 0, pt.X, pt.Y, DragDropEffects.Copy, DragDropEffects.Copy)})
+                                                                                             dropped = True
+                                                                                         End If
+                                                                                         x.Close()
+                                                                                     End Sub
+                                                                  t.Start()
+                                                                  Return True
+                                                              End Function)
+                    frm.tbnXepLichHoc.PerformClick()
+                    Assert.DoesNotContain(answer.Seen, Function(s) s.StartsWith("Thông báo"))
+                End Using
+                Assert.True(dropped)
+            End Using
+            Dim row = Connect.SelectTable("SELECT Thu, Tiet, Ca_hoc, Da_xep_lich FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3)).Rows(0)
+            Assert.Equal("1,0,0,True", String.Join(",", CInt(row("Thu")), CInt(row("Tiet")), CInt(row("Ca_hoc")), CBool(row("Da_xep_lich"))))
+        Finally
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ThoiKhoaBieuMain_XepTuDong_PlacesAClassesTwoSessionsOnPeriodsThatDoNotOverlap()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
