@@ -554,6 +554,74 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
+    ' The manual timetable of screen 203 for the other schools (lorlaVia_XepThoiKhoaBieuThuCong) on the credit class's period,
+    ' weeks 1 to lastWeek, as its "Xếp theo danh sách" opens it.
+    Private Shared Function OpenThuCong(tc As Integer(), week1 As Integer, lastWeek As Integer) As lorlaVia_XepThoiKhoaBieuThuCong
+        Dim frm As New lorlaVia_XepThoiKhoaBieuThuCong(New ESS.Bussines.ThoiKhoaBieu_OISP(tc(0), 2030, 2030, 1, lastWeek, 1, False), Nothing, 0, week1, 0, 0, 0, 0, "")
+        frm.Ky_dang_ky = tc(0) : frm.Hoc_ky = 1 : frm.Nam_hoc = "2030-2031" : frm.Tu_nam = 2030 : frm.Den_nam = 2030
+        frm.Tuan_thu = 1 : frm.Tuan_bat_dau_ky = 1 : frm.Tuan_ket_thuc_ky = lastWeek : frm.Quyen = mdlCommon.CheckQuyen(70102)
+        frm.Show()
+        Return frm
+    End Function
+
+    ' A start week typed that the week plan lacks is refused and put back, and the class's placed periods are counted
+    ' again; a session on the first day (Thứ 2, day 0) counts (here 3 periods over weeks 1-2).
+    <Fact>
+    Public Sub XepThoiKhoaBieuThuCong_ARefusedWeekRecountsTheClassWithItsSessionOnTheFirstDay()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Thu = 0 WHERE ID_lop_tc = " & tc(3))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(), frm = OpenThuCong(tc, ids(1), 2)
+                Dim v = frm.grvSuKien
+                v.FocusedRowHandle = 0
+                v.SetRowCellValue(0, "Tu_tuan", 9)
+                Assert.Single(answer.Seen)
+                Assert.Equal({"1", "6"}, {CStr(v.GetRowCellValue(0, "Tu_tuan")), CStr(v.GetRowCellValue(0, "So_tiet_da_xep"))})
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    ' Its split ("Ngắt sự kiện này") at a week: the session's last week leaves nothing to split off and is refused; an
+    ' earlier week gives a new session with the rest, numbered after the class's sessions (here two, so #3).
+    <Fact>
+    Public Sub XepThoiKhoaBieuThuCong_SplittingASessionAtItsLastWeekIsRefused_AndTheNewPartFollowsTheClasssSessions()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & ids(0) & ", 3, '2030-09-17', '2030-09-23')")
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Den_tuan = 3, Den_ngay = '2030-09-23' WHERE ID_lop_tc = " & tc(3))
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (" & tc(3) & ", 3, 5, 2, 1, 1, 2030, 2030, '2030-09-03', '2030-09-09')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim week = "3"
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim t = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                              If t IsNot Nothing Then t.Text = week
+                                                              Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) "Yes,OK".Split(","c).Contains(x.Text.Replace("&", "")))
+                                                              If b IsNot Nothing Then b.PerformClick()
+                                                              Return b IsNot Nothing
+                                                          End Function), frm = OpenThuCong(tc, ids(1), 3)
+                Dim v = frm.grvSuKien
+                v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Tiet")) = "1-3")
+                frm.btnMnNgatSuKien.PerformClick()
+                Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
+                week = "2"
+                frm.btnMnNgatSuKien.PerformClick()
+                Dim rows = Connect.SelectTable("SELECT Tu_tuan, Den_tuan FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " AND Tiet = 0 ORDER BY Tu_tuan").Rows.Cast(Of DataRow)()
+                Assert.Equal({"1-2", "3-3"}, rows.Select(Function(r) r(0) & "-" & r(1)))
+                v = frm.grvSuKien
+                Assert.Equal("#3", CStr(v.GetRowCellValue(Enumerable.Range(0, v.DataRowCount).Single(Function(i) CStr(v.GetRowCellValue(i, "Tiet")) = "1-3" AndAlso CInt(v.GetRowCellValue(i, "Tu_tuan")) = 3), "Buoi_hoc")))
+            End Using
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
     ' Screen 203's "Xếp lịch theo phạm vi" (lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi) on the credit class's period, weeks 1
     ' to lastWeek, as the button opens it.
     Private Shared Function OpenPhamVi(tc As Integer(), week1 As Integer, lastWeek As Integer) As lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
