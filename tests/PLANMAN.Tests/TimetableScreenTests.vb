@@ -586,6 +586,42 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
+    ' With "lọc hiển thị lịch của lớp tín chỉ - theo giai đoạn của sự kiện" on, the class's timetable shows its own sessions of
+    ' the chosen session's period, not those of another class of that period (here TKB-TC.2 on Thứ 2, periods 6-7).
+    <Fact>
+    Public Sub XepThoiKhoaBieuThuCong_TheClassPeriodFilterShowsOnlyTheClasssOwnSessions()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Thu = 0 WHERE ID_lop_tc = " & tc(3))
+        Dim other = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & tc(2) & ", N'TKB-TC.2', N'" & ids(4) & "', 2, 0, 0, 0) SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (" & other & ", 0, 5, 2, 1, 2, 2030, 2030, '2030-09-04', '2030-09-11')")
+        ' the periods of the day (0-4 morning, 5-6 afternoon), the grid's rows
+        Dim gio = CInt(Connect.ExecuteScalar("INSERT INTO dmGioHoc (Ca, Tiet, Gio_bat_dau, Gio_ket_thuc) VALUES (0, 0, N'07:00', N'07:50') SELECT @@IDENTITY"))
+        For t = 1 To 6
+            Connect.Execute("INSERT INTO dmGioHoc (Ca, Tiet, Gio_bat_dau, Gio_ket_thuc) VALUES (" & (t \ 5) & ", " & t & ", N'" & (7 + t) & ":00', N'" & (7 + t) & ":50')")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(), frm = OpenThuCong(tc, ids(1), 2)
+                Dim v = frm.grvSuKien
+                v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
+                Dim cell = Function(tiet As String, col As String) CStr(CType(frm.grcTKB.DataSource, DataTable).Select("Tiet = '" & tiet & "'")(0)(col))
+                frm.tsLocLichHienThiSuKienLopTinChiTheoGiaiDoanSuKien.Checked = True
+                Try
+                    Assert.Equal({"#0", ""}, {cell("1", "Thu_0_show"), cell("6", "Thu_0_show")})
+                Finally
+                    frm.tsLocLichHienThiSuKienLopTinChiTheoGiaiDoanSuKien.Checked = False
+                End Try
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM dmGioHoc WHERE ID >= " & gio)
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & other)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & other)
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
     ' Its split ("Ngắt sự kiện này") at a week: the session's last week leaves nothing to split off and is refused; an
     ' earlier week gives a new session with the rest, numbered after the class's sessions (here two, so #3).
     <Fact>
