@@ -70,8 +70,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
     ''' </summary>
     Private mTu_ngay As DateTime
     Private mDen_ngay As DateTime
-    Public mListSuKienThayDoi As List(Of Su_kienModel)
-    Public mListSuKienReThayDoi As List(Of Su_kienModel)
+    Public mListSuKienThayDoi As New List(Of Su_kienModel)
+    Public mListSuKienReThayDoi As New List(Of Su_kienModel)
     Public mListSuKien As List(Of Su_kienModel)
     Public mbllThoiKhoaBieu As ThoiKhoaBieu_OISP
     Private mkhTuan As KeHoachTuan_BLL
