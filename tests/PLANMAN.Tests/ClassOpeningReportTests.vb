@@ -173,6 +173,70 @@ Public Class ClassOpeningReportTests
         End Try
     End Sub
 
+    ' The graduation internship summary of all sites totals each site's column (a "CS.<site>" column of its data) under the list.
+    <Fact>
+    Public Sub MoLopVaPhanPhong_TongHopSinhVienTTTNTatCaCoSo_TotalsEachSitesColumn()
+        Dim d = Make()
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET Loai_lop = 2 WHERE ID_lop_tc = " & d(1)(3))
+        Try
+            Using answer As New TimetableGridTests.Modals(), frm = Open(d)
+                frm.btnTongHopSinhVienTTTNTatCaCoSo.PerformClick()
+                Assert.Equal({"CỘNG", "1", "1"}, Printed().SkipWhile(Function(x) x <> "CỘNG").Take(3))
+            End Using
+        Finally
+            Drop(d)
+        End Try
+    End Sub
+
+    ' The internship summaries of the screen, on data made as the screen makes it, number their rows and total them over
+    ' the whole list (each site group of the student list over its own rows) when the list runs over several pages.
+    <Fact>
+    Public Sub InternshipSummaries_NumberAndTotalTheirRowsOverAllPages()
+        Dim months = Function(m As Integer, y As Integer)
+                         Dim t As New DataTable()
+                         t.Columns.Add("Thang") : t.Columns.Add("Nam")
+                         t.Rows.Add(m, y)
+                         Return t
+                     End Function
+        Dim sites As New DataTable()
+        sites.Columns.Add("ID_co_so") : sites.Columns.Add("Ten_co_so")
+        sites.Rows.Add(1, "Bệnh viện A") : sites.Rows.Add(2, "Bệnh viện B")
+
+        Dim t1 = Texts(New rptIXLAVIO_ThongKeSVTTBVTatCaDiaDiem(Rows("ID_co_so|Ten_co_so|Tong_ky1|Tong_ky2|Ca_nam|T.9.2031|T.2.2032", 60, Function(i) {i, "CS" & i, 1, 2, 3, 1, 2}), months(9, 2031), months(2, 2032)))
+        Assert.Equal({"60", "60", "120", "120", "180"}, t1.SkipWhile(Function(x) Not x.StartsWith("Tổng cộng")).Skip(1).Take(5))
+        Dim t2 = Texts(New rptIXLAVIO_ThongKeSVTTCDTatCaDiaDiem(Rows("ID_co_so|Ten_co_so|Tong_ky1|Tong_ky2|Ca_nam", 60, Function(i) {i, "CS" & i, 1, 2, 3})))
+        Assert.All(Enumerable.Range(1, 60), Sub(i) Assert.Equal(CStr(i), t2(t2.IndexOf("CS" & i) - 1)))
+        Dim t3 = Texts(New rptIXLAVIO_ThongKeSVTTTNTatCaDiaDiem(Rows("ID_chuyen_nganh|Chuyen_nganh|ID_lop|Ten_lop|CS.1|CS.2|Tong_cong", 60, Function(i) {1, "Chuyên ngành", i, "L" & i, 1, 2, 3}), sites))
+        Assert.Equal({"CỘNG", "60", "120", "180"}, t3.SkipWhile(Function(x) x <> "CỘNG").Take(4))
+        Dim t4 = Texts(New rptIXLAVIO_ThongKeSoLuongSVTTBV(Rows("Ten_lop_hp|Si_so|Thoi_gian|So_phongs|Ten_cas|T.9.2031", 60, Function(i) {"HP" & i, 2, "1 tuần", "P", "Sáng", 2}), months(9, 2031)))
+        Assert.All(Enumerable.Range(1, 60), Sub(i) Assert.Equal(CStr(i), t4(t4.IndexOf("HP" & i) - 1)))
+        Dim t5 = Texts(New rptIXLAVIO_ThongKeSoLuongSVTTCD(Rows("Thoi_gian|Ten_lop_hp|Si_so", 60, Function(i) {"1 tuần", "HP" & i, 2})))
+        Assert.All(Enumerable.Range(1, 60), Sub(i) Assert.Equal(CStr(i), t5(t5.IndexOf("HP" & i) - 1)))
+        Assert.Equal({"Tổng cộng", "120"}, t5.SkipWhile(Function(x) x <> "Tổng cộng").Take(2))
+        Dim t6 = Texts(New rptIXLAVIO_DanhSachSVTTTN(Rows("Loai_co_so|Ten_co_so|So_phong|Ho_ten|Ten_lop|Dienthoai_canhan", 5, Function(i) {If(i <= 3, "I. Tại A", "II. Ngoài A"), "BV" & i, "P", "SV" & i, "L", "09"})))
+        Assert.Equal({"3", "2"}, t6.Where(Function(x, i) i > 0 AndAlso t6(i - 1) = "Tổng cộng"))
+    End Sub
+
+    ' A table of n rows with text columns and the title columns, as the screen gives its reports.
+    Private Shared Function Rows(columns As String, n As Integer, row As Func(Of Integer, Object())) As DataTable
+        Dim t As New DataTable()
+        For Each c In columns.Split("|"c)
+            t.Columns.Add(c)
+        Next
+        For i = 1 To n
+            t.Rows.Add(row(i))
+        Next
+        AddTieuDe(t, "")
+        Return t
+    End Function
+
+    ' The texts a report prints, page by page in reading order.
+    Private Shared Function Texts(r As DevExpress.XtraReports.UI.XtraReport) As List(Of String)
+        r.CreateDocument()
+        Return r.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks.OrderBy(Function(b) b.Rect.Top).ThenBy(Function(b) b.Rect.Left)).
+            Select(Function(b) b.Text).Where(Function(x) x <> "").ToList()
+    End Function
+
     ' The attendance lists are workbooks of one sheet per ticked class, split into the number of columns typed; the list exports to a workbook.
     <Fact>
     Public Sub MoLopVaPhanPhong_AttendanceListsAndTheListSaveWorkbooks()
