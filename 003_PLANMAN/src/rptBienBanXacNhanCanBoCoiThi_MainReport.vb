@@ -29,7 +29,8 @@ Public Class rptBienBanXacNhanCanBoCoiThi_MainReport
                 Key1 = Key.Text
             End If
             detailDt = dictData(Key1)
-            Dim report = CType(XrSubreport1.ReportSource, rptBienBanXacNhanCanBoCoiThi)
+            Dim report As New rptBienBanXacNhanCanBoCoiThi()
+            XrSubreport1.ReportSource = report
             report.Binding(dictData(Key1))
         Catch ex As Exception
             e.Cancel = True
