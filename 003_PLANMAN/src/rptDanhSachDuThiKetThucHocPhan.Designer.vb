@@ -104,7 +104,7 @@ Partial Class rptDanhSachDuThiKetThucHocPhan
         '
         Me.XrTableCell13.Name = "XrTableCell13"
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell13.Summary = XrSummary1
         resources.ApplyResources(Me.XrTableCell13, "XrTableCell13")
         '
