@@ -107,7 +107,7 @@ Partial Class rptIXLAVIO_DangKySinhVienTTBV
         Me.STT.Name = "STT"
         Me.STT.StylePriority.UseBorders = False
         XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.STT.Summary = XrSummary1
         Me.STT.Weight = 0.22471022116463804R
         '
