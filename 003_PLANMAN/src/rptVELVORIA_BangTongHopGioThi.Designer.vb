@@ -115,7 +115,7 @@ Partial Class rptVELVORIA_BangTongHopGioThi
         '
         Me.Thu.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumRecordNumber()")})
         Me.Thu.Name = "Thu"
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.Thu.Summary = XrSummary1
         resources.ApplyResources(Me.Thu, "Thu")
         '
@@ -457,7 +457,7 @@ Partial Class rptVELVORIA_BangTongHopGioThi
         Me.XrTableCell19.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumSum([Tong_gio_ky1])")})
         Me.XrTableCell19.Multiline = True
         Me.XrTableCell19.Name = "XrTableCell19"
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell19.Summary = XrSummary2
         resources.ApplyResources(Me.XrTableCell19, "XrTableCell19")
         '
@@ -472,7 +472,7 @@ Partial Class rptVELVORIA_BangTongHopGioThi
         Me.XrTableCell21.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumSum([Tong_gio_ky2])")})
         Me.XrTableCell21.Multiline = True
         Me.XrTableCell21.Name = "XrTableCell21"
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell21.Summary = XrSummary3
         resources.ApplyResources(Me.XrTableCell21, "XrTableCell21")
         '
@@ -481,7 +481,7 @@ Partial Class rptVELVORIA_BangTongHopGioThi
         Me.XrTableCell22.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumSum([Tong_gio_ca_nam])")})
         Me.XrTableCell22.Multiline = True
         Me.XrTableCell22.Name = "XrTableCell22"
-        XrSummary9.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary9.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell22.Summary = XrSummary9
         resources.ApplyResources(Me.XrTableCell22, "XrTableCell22")
         '
