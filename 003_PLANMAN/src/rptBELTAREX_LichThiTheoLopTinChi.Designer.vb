@@ -99,7 +99,7 @@ Partial Class rptBELTAREX_LichThiTheoLopTinChi
         '
         Me.XrTableCell4.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumRecordNumber()")})
         Me.XrTableCell4.Name = "XrTableCell4"
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrTableCell4.Summary = XrSummary1
         resources.ApplyResources(Me.XrTableCell4, "XrTableCell4")
         '
