@@ -97,7 +97,7 @@ Partial Class rptVELVORIA_DanhSachCamThi
         '
         Me.TT.ExpressionBindings.AddRange(New DevExpress.XtraReports.UI.ExpressionBinding() {New DevExpress.XtraReports.UI.ExpressionBinding("BeforePrint", "Text", "sumRecordNumber()")})
         Me.TT.Name = "TT"
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.TT.Summary = XrSummary1
         resources.ApplyResources(Me.TT, "TT")
         '
