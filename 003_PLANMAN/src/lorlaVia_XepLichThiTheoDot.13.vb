@@ -146,8 +146,8 @@ CONVERT(INT,dg.Gio_ket_thuc_code) >= " & GioBatDau & " ORDER BY d.Ten_mon, a.Ten
                             If chkCheckTrung.Checked = False Then
                                 ' This finds candidates who have a class on the weekday given by
                                 ' ngayInt, whose date range holds the exam date and whose period
-                                ' span covers the new start. It tests only the new start against
-                                ' the class span, on dmGioHoc.
+                                ' span overlaps the new span. It uses the same start and end rule
+                                ' as the exam query, on dmGioHoc.
                                 Dim tableTrungLich As DataTable = ESSConnect.Connect.SelectTable("SELECT mh.Ten_mon, b.Ten_lop_hp, (d.Thu +2) AS Thu, (d.Tiet +1) AS Tiet, d.Tu_tuan, d.Den_tuan, l.Ten_lop, e.Ma_sv, e.Ho_ten
 FROM STU_DanhSachLopTinChi a JOIN 
 PLAN_LopTinChi_TC b ON b.ID_lop_tc = a.ID_lop_tc JOIN 
@@ -159,7 +159,7 @@ STU_HoSoSinhVien e ON e.ID_sv = a.ID_sv JOIN
 STU_DanhSach ds ON e.ID_sv = ds.ID_sv JOIN 
 STU_Lop l ON l.ID_lop = ds.ID_lop JOIN 
 dmMonHoc mh ON mh.ID_mon = c.ID_mon 
-WHERE a.ID_sv IN (SELECT ID_sv FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (" & str_ID_dot_thi_phongs & ")) AND d.Thu = " & ngayInt & " AND d.Tu_ngay <= '" & mdlCommon.ConvertDateToStringSql(Ngay_thi) & "' AND d.Den_ngay >= '" & mdlCommon.ConvertDateToStringSql(Ngay_thi) & "' AND CONVERT(INT,tg.Gio_bat_dau_code) <= " & GioBatDau & " AND CONVERT(INT,dg.Gio_ket_thuc_code) >= " & GioBatDau & "
+WHERE a.ID_sv IN (SELECT ID_sv FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong IN (" & str_ID_dot_thi_phongs & ")) AND d.Thu = " & ngayInt & " AND d.Tu_ngay <= '" & mdlCommon.ConvertDateToStringSql(Ngay_thi) & "' AND d.Den_ngay >= '" & mdlCommon.ConvertDateToStringSql(Ngay_thi) & "' AND CONVERT(INT,tg.Gio_bat_dau_code) <= " & GioKetThuc & " AND CONVERT(INT,dg.Gio_ket_thuc_code) >= " & GioBatDau & "
 ORDER BY mh.Ten_mon, b.Ten_lop_hp", False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
                                 If tableTrungLich.Rows.Count > 0 Then
                                     If MessageBox.Show("Có sinh viên trùng với lịch học môn " & mdlCommon.GetTableList(tableTrungLich, "Ten_mon") & ". Nhấn Yes để xuất chi tiết, nhấn No để thoát.", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
