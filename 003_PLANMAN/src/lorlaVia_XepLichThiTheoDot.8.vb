@@ -207,7 +207,7 @@ NHUtdCTusBkCa108:
 
 
                                         If item("Tu_tiet") <= mRandTiet + rMonThi("So_tiet") And
-                                           mRandTiet + rMonThi("So_tiet") <= item("Tu_tiet") + item("So_tiet") Then
+                                           mRandTiet < item("Tu_tiet") + item("So_tiet") Then
                                             kd += 1
                                             GoTo NHUtdCTusBkCa108
                                         End If
@@ -422,7 +422,7 @@ NhuTDanhYeuTh116: 'nhảy đến đây và chọn phòng lại
                                 End If
 
                                 'Kiểm tra phòng so với phòng đã xếp trước đó
-                                Dim m_daxep_truoc As DataRow() = mUnChonData.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# = Ngay_thi AND ID_phong = " & rDangXepIDPhong & " AND " & rDanhsachMonThi("Tu_tiet") & " >= Tu_tiet AND " & rDanhsachMonThi("Tu_tiet") & " <= (Tu_tiet + So_tiet)")
+                                Dim m_daxep_truoc As DataRow() = mUnChonData.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# = Ngay_thi AND ID_phong = " & rDangXepIDPhong & " AND " & (CInt(rDanhsachMonThi("Tu_tiet")) + CInt(Val(rDanhsachMonThi("So_tiet").ToString))) & " > Tu_tiet AND " & rDanhsachMonThi("Tu_tiet") & " <= (Tu_tiet + So_tiet)")
                                 If m_daxep_truoc.Length > 0 Then
                                     'Xóa phòng xếp vào rồi không xếp nữa, ko lưu lại bởi vì đó ko phải là phòng phù hợp
                                     mDanhSachPhongPhuHop.RemoveAt(f)
