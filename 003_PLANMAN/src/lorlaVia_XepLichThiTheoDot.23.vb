@@ -116,7 +116,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                 Next
 
                 ' Kiểm tra hoán đổi phòng thi
-                Dim tbPT As DataTable = Connect.SelectTable("SELECT ID_dot_thi_phong, ID_dot_thi, ID_mons FROM TCT_DotThi_Phong WHERE isEdit = 0 AND ID_dot_thi = " & luDot.EditValue, False, CacheConnect.CacheExpiryTime.FiveMinutes)
+                Dim tbPT As DataTable = Connect.SelectTable("SELECT ID_dot_thi_phong, ID_dot_thi, ID_mons FROM TCT_DotThi_Phong WHERE isEdit = 0 AND ID_dot_thi = " & luDot.EditValue, False, CacheConnect.CacheExpiryTime.NoCache)
                 For i = 0 To tbPT.Rows.Count - 1
                     Dim Rows As DataRow = tbPT.Rows(i)
                     Await UpdateThongTinPhongThi(Rows("ID_dot_thi"), Rows("ID_mons"), Rows("ID_dot_thi_phong"))
