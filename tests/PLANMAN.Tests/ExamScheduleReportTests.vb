@@ -199,11 +199,31 @@ Public Class ExamScheduleReportTests
     End Sub
 
     <Fact>
+    Public Sub TongHopSoLuongCanBoCoiThiTheoGio_CountsASupervisorWhoAlsoSupports_OncePerRole()
+        WithSchedule("", Sub(frm, d)
+                         Connect.Execute("UPDATE TCT_DotThi_Phong SET ID_cb_ho_tro = N'XLTGV1' WHERE ID_dot_thi_phong = " & d("TCT_DotThi_Phong"))
+                         Dim t = Press(frm.btnTongHopSoLuongCanBoCoiThiTheoGio)
+                         Assert.Equal({"Giám Thị Một", "Đơn vị XLT", "1"}, t.SkipWhile(Function(x) x <> "Giám Thị Một").Take(3))
+                         Assert.Equal({"Giám Thị Một - HT", "Đơn vị XLT", "1"}, t.SkipWhile(Function(x) x <> "Giám Thị Một - HT").Take(3))
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TongHopSoLuongDuThiTheoKhoa_CountsTheFacultysCandidates()
         WithSchedule("", Sub(frm, d)
                          Dim t = Press(frm.btnTongHopSoLuongDuThiTheoKhoa)
                          Assert.Contains("Khoa XLT", t)
                          Assert.Equal("1", t.SkipWhile(Function(x) x <> "Số SV dự thi thực tế").ElementAt(1))
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TongHopSoLuongDuThiTheoKhoa_LeavesACandidateWithANote_OutOfTheAttendees()
+        WithSchedule("", Sub(frm, d)
+                         Connect.Execute("UPDATE MARK_TochucThiChiTiet_TC SET Ghi_chu_thi = N'Vắng thi' WHERE ID_thi = " & d("MARK_TochucThi_TC"))
+                         Dim t = Press(frm.btnTongHopSoLuongDuThiTheoKhoa)
+                         Assert.Equal("1", t.SkipWhile(Function(x) x <> "Số SV theo danh sách thi").ElementAt(1))
+                         Assert.Equal("0", t.SkipWhile(Function(x) x <> "Số SV dự thi thực tế").ElementAt(1))
                      End Sub)
     End Sub
 
