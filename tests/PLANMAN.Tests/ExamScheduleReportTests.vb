@@ -228,6 +228,27 @@ Public Class ExamScheduleReportTests
     End Sub
 
     <Fact>
+    Public Sub NgayThi_KeepsTheDate_WhenACandidatesOtherExamStartsDuringTheExam()
+        WithSchedule("", Sub(frm, d)
+                         ' the room's exam runs periods 1-2 (07:00-08:30); on the 17th its candidate sits another exam from 07:45
+                         Dim khac = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Ngay_thi, Tu_tiet, So_tiet) VALUES (" & d("TCT_DotThi") & ", N'" & d("dmMonHoc") & "', 2, 0, N'P 2', '" & Year & "-12-17', 2, 1)")
+                         Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv, SBD) VALUES (" & khac & ", N'XLT1', N'002')")
+                         Try
+                             Dim view = frm.grvDanhSachPhong
+                             view.FocusedRowHandle = 0
+                             view.FocusedColumn = view.Columns("Ngay_thi")
+                             Using m As New ModalForms()
+                                 view.ShowEditor()
+                                 CType(view.ActiveEditor, DevExpress.XtraEditors.LookUpEdit).EditValue = New Date(Year, 12, 17)
+                             End Using
+                             Assert.Equal(CDate(Ngay), CDate(Connect.ExecuteScalar("SELECT Ngay_thi FROM TCT_DotThi_Phong WHERE ID_dot_thi_phong = " & d("TCT_DotThi_Phong"))))
+                         Finally
+                             Connect.Execute("DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & khac)
+                         End Try
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BienBanGiamSatLamDePhongMay_PrintsTheComputerRoom()
         WithSchedule("VELVORIA", Sub(frm, d) Assert.Contains("XLT-101", Press(frm.btnBienBanGiamSatLamDePhongMay)), 1)
     End Sub
