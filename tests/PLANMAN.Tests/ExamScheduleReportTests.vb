@@ -249,6 +249,20 @@ Public Class ExamScheduleReportTests
     End Sub
 
     <Fact>
+    Public Sub DeleteKey_ClearsTheRoomsSupervisorToNull()
+        WithSchedule("", Sub(frm, d)
+                         Dim sql = "SELECT ID_cb_giam_sat_thi FROM TCT_DotThi_Phong WHERE ID_dot_thi_phong = " & d("TCT_DotThi_Phong")
+                         Connect.Execute("UPDATE TCT_DotThi_Phong SET ID_cb_giam_sat_thi = N'XLTGV1' WHERE ID_dot_thi_phong = " & d("TCT_DotThi_Phong"))
+                         frm.grvDanhSachPhong.FocusedRowHandle = 0
+                         frm.grvDanhSachPhong.FocusedColumn = frm.grvDanhSachPhong.Columns("Giao_vien_giam_sat_thi")
+                         Using m As New ModalForms(Nothing, "Yes")
+                             GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSachPhong, {New KeyEventArgs(Keys.Delete)})
+                         End Using
+                         Assert.IsType(Of DBNull)(Connect.ExecuteScalar(sql))
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BienBanGiamSatLamDePhongMay_PrintsTheComputerRoom()
         WithSchedule("VELVORIA", Sub(frm, d) Assert.Contains("XLT-101", Press(frm.btnBienBanGiamSatLamDePhongMay)), 1)
     End Sub
