@@ -249,6 +249,33 @@ Public Class ExamScheduleReportTests
     End Sub
 
     <Fact>
+    Public Sub Tiet_KeepsTheSlot_WhenACandidatesOtherExamStartsInTheExamsLastPeriod()
+        ' a third exam period, 08:45-09:30
+        Dim gio3 = NewId("INSERT INTO dmGioThi (Ca, Thu_tu_ca, Tiet, Gio_bat_dau, Gio_bat_dau_code, Gio_ket_thuc, Gio_ket_thuc_code, TimeStart, TimeEnd) VALUES (91, 1, 3, N'08:45', N'084500', N'09:30', N'093000', '08:45', '09:30')")
+        Try
+            WithSchedule("", Sub(frm, d)
+                             ' the room's two-period exam moves to start at 07:45, so it runs to 09:30; its candidate sits another exam from 08:45 that day
+                             Dim khac = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Ngay_thi, Tu_tiet, So_tiet) VALUES (" & d("TCT_DotThi") & ", N'" & d("dmMonHoc") & "', 2, 0, N'P 2', '" & Ngay & "', 3, 1)")
+                             Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv, SBD) VALUES (" & khac & ", N'XLT1', N'002')")
+                             Try
+                                 Dim view = frm.grvDanhSachPhong
+                                 view.FocusedRowHandle = 0
+                                 view.FocusedColumn = view.Columns("Tu_tiet")
+                                 Using m As New ModalForms()
+                                     view.ShowEditor()
+                                     CType(view.ActiveEditor, DevExpress.XtraEditors.LookUpEdit).EditValue = "3"
+                                 End Using
+                                 Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT Tu_tiet FROM TCT_DotThi_Phong WHERE ID_dot_thi_phong = " & d("TCT_DotThi_Phong"))))
+                             Finally
+                                 Connect.Execute("DELETE FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & khac)
+                             End Try
+                         End Sub)
+        Finally
+            Connect.Execute("DELETE FROM dmGioThi WHERE ID = " & gio3)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DeleteKey_ClearsTheRoomsSupervisorToNull()
         WithSchedule("", Sub(frm, d)
                          Dim sql = "SELECT ID_cb_giam_sat_thi FROM TCT_DotThi_Phong WHERE ID_dot_thi_phong = " & d("TCT_DotThi_Phong")
