@@ -228,6 +228,30 @@ Public Class ExamScheduleReportTests
     End Sub
 
     <Fact>
+    Public Sub DroppingATwoPeriodExamOnTheLastPeriod_KeepsItsDate()
+        WithSchedule("", Sub(frm, d)
+                         ' the user drags the room's two-period exam onto the day's last period, on the 17th
+                         Dim room = CType(frm.grcDanhSachPhong.DataSource, DataTable).Rows(0)
+                         Dim host = frm.grcDanhSach.Controls.OfType(Of DataGridView)().First()
+                         Dim col = host.Columns(frm.grvDanhSach.Columns("T_17.12." & Year & "_isShow").Name)
+                         host.FirstDisplayedScrollingColumnIndex = col.Index
+                         Dim cell = host.GetCellDisplayRectangle(col.Index, host.Rows.Cast(Of DataGridViewRow)().Last().Index, False)
+                         Dim pt = host.PointToScreen(New Point(cell.X + 2, cell.Y + 2))
+                         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                         Try
+                             Threading.Thread.CurrentThread.CurrentCulture = Program.SchoolCulture
+                             Using m As New ModalForms()
+                                 GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcDanhSach,
+                                     {New DragEventArgs(New DataObject(room), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+                             End Using
+                         Finally
+                             Threading.Thread.CurrentThread.CurrentCulture = culture
+                         End Try
+                         Assert.Equal(CDate(Ngay), CDate(Connect.ExecuteScalar("SELECT Ngay_thi FROM TCT_DotThi_Phong WHERE ID_dot_thi_phong = " & d("TCT_DotThi_Phong"))))
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NgayThi_KeepsTheDate_WhenACandidatesOtherExamStartsDuringTheExam()
         WithSchedule("", Sub(frm, d)
                          ' the room's exam runs periods 1-2 (07:00-08:30); on the 17th its candidate sits another exam from 07:45
