@@ -658,6 +658,33 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
+    ' Delete on a session's day cell ("Thứ") clears its day, in the grid as in the database (here Thứ 3, day 1, to none), and
+    ' the undo ("Hoàn tác") puts it back.
+    <Fact>
+    Public Sub XepThoiKhoaBieuThuCong_DeleteOnTheDayCellClearsTheSessionsDay()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Dim keyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(), frm = OpenThuCong(tc, ids(1), 2)
+                Dim v = frm.grvSuKien
+                v.FocusedRowHandle = 0
+                v.FocusedColumn = v.Columns("Thu")
+                Assert.Equal("3", CStr(v.GetRowCellValue(0, "Thu")))
+                keyDown.Invoke(frm.grcSuKien, {New KeyEventArgs(Keys.Delete)})
+                Assert.Equal("", CStr(v.GetRowCellValue(0, "Thu")))
+                Assert.Equal(-1, CInt(Connect.ExecuteScalar("SELECT Thu FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
+                frm.btn_Undo.PerformClick()
+                Assert.Equal("3", CStr(v.GetRowCellValue(0, "Thu")))
+            End Using
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT Thu FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
+        Finally
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
     ' Screen 203's "Xếp lịch theo phạm vi" (lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi) on the credit class's period, weeks 1
     ' to lastWeek, as the button opens it.
     Private Shared Function OpenPhamVi(tc As Integer(), week1 As Integer, lastWeek As Integer) As lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
