@@ -313,6 +313,58 @@ Public Class ExamScheduleReportTests
                      End Sub)
     End Sub
 
+    ''' <summary>Gives the round a second course B of the same scope, in room P 2 (on the round's day from period presetB
+    ''' when given, else unscheduled), moves course A's two-period exam to start at period startA, and runs the automatic
+    ''' scheduling on B alone, B's start allowed only at period allowed; returns B's row in the schedule it shows.</summary>
+    Private Shared Function XepTuDongB(startA As Integer, presetB As Integer, allowed As String) As DataRow
+        Dim d = NewRound(0)
+        Dim monB = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XLT02', N'Môn B', " & d("dmBoMon") & ")")
+        Try
+            Dim dot = d("TCT_DotThi"), pv = d("dmMonHoc") & "," & monB
+            Connect.Execute("INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, isGen) VALUES (" & dot & ", N'" & monB & "', 1, 0, 1)")
+            Connect.Execute("INSERT INTO TCT_DotThi_Mon (ID_dot_thi, ID_mon, [Group], ID_thanh_phan_thi, So_tin_chi, ID_lop_tc, ID_hinh_thuc, Khoa_hocs, Pham_vi_mon) VALUES (" & dot & ", " & monB & ", 1, 0, 3, " & d("PLAN_LopTinChi_TC") & ", " & d("dmHinhThucThi") & ", N'47', N'" & pv & "')")
+            Connect.Execute("UPDATE TCT_DotThi_Mon SET Pham_vi_mon = N'" & pv & "' WHERE ID_dot_thi = " & dot)
+            Connect.Execute("UPDATE TCT_DotThi_Phong SET Tu_tiet = " & (startA - 1) & " WHERE ID_dot_thi = " & dot)
+            Connect.Execute("UPDATE TCT_DotThi SET Tu_ngay = '" & Ngay & "', Den_ngay = '" & Ngay & "' WHERE ID_dot_thi = " & dot)
+            Dim idB = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Ngay_thi, Tu_tiet, So_tiet, Si_so, ID_cb_coi_thi1, ID_cb_coi_thi2, Ten_lops, Khoa_hocs) VALUES (" &
+                            dot & ", N'" & monB & "', 1, 0, N'P 2', " & If(presetB > 0, "'" & Ngay & "', " & (presetB - 1), "NULL, NULL") & ", 2, 1, N'XLTGV1', N'XLTGV2', N'XLT-LOP', N'47')")
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_XepLichThiTheoDot()
+                frm.Show()
+                frm.luHocKy.EditValue = 1
+                frm.luNamHoc.EditValue = Year
+                frm.luDot.EditValue = dot
+                frm.chkChoPhepXepLich.Checked = presetB = 0
+                frm.chkChoPhepXepPhong.Checked = True
+                For Each c In {frm.chkChoPhepXepT7, frm.chkChoPhepXepCN, frm.chkChoPhepTimPhongKhacTinhChat, frm.chkUuTienCungHocPhanThiCungCoSo, frm.chkChoPhepXepGiaoVien1, frm.chkChoPhepXepGiaoVien2}
+                    c.Checked = False
+                Next
+                frm.ThamSoTietDuocXep3Tc.Text = allowed
+                For Each r As DataRow In CType(frm.grcDanhSachPhong.DataSource, DataTable).Rows
+                    r("Chon") = CInt(r("ID_dot_thi_phong")) = idB
+                Next
+                Dim shown As DataTable = Nothing
+                Using m As New ModalForms(Sub(f) If TypeOf f Is lorlaVia_ViewLichXep Then shown = CType(f.GetType().GetField("mdt", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DataTable).Copy())
+                    frm.btnXepTuDong.PerformClick()
+                End Using
+                Return shown.Select("ID_dot_thi_phong = " & idB).Single()
+            End Using
+        Finally
+            DeleteRound(d)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & monB)
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub XepTuDong_StartsNoCourseBeforeItsScopesOtherCourseEnds_NorBooksARoomTwice()
+        ' course A sits periods 2-3: B may not start in A's last period, but may right after it
+        Assert.Equal("", XepTuDongB(2, 0, "3")("Tu_tiet").ToString())
+        Assert.Equal("4", XepTuDongB(2, 0, "4")("Tu_tiet").ToString())
+        ' B, set for periods 1-2, does not get A's room while A holds it 2-3, but does when A holds it 3-4
+        Assert.Equal("", XepTuDongB(2, 1, "1")("So_phong").ToString())
+        Assert.Equal("XLT-101", XepTuDongB(3, 1, "1")("So_phong").ToString())
+    End Sub
+
     <Fact>
     Public Sub BienBanGiamSatLamDePhongMay_PrintsTheComputerRoom()
         WithSchedule("VELVORIA", Sub(frm, d) Assert.Contains("XLT-101", Press(frm.btnBienBanGiamSatLamDePhongMay)), 1)
