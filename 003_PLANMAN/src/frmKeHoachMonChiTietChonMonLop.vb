@@ -349,9 +349,9 @@ Public Class frmKeHoachMonChiTietChonMonLop
     ''' </summary>
     Private Sub SetColInGridView()
         Try
-            mliColNotEdit.Clear()
             Dim sUserID As String = Replace(CStr(mdlCommon.gobjUser.UserID), "'", "''")
             Dim tbl As DataTable = ESSConnect.Connect.SelectTable($"SELECT * FROM {mTableFileName} WHERE UserID = '{sUserID}'", False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
+            mliColNotEdit.Clear()
             For Each dr As DataRow In tbl.Rows
                 ' An empty or null isEdit counts as editable.
                 If Not String.IsNullOrEmpty(dr("isEdit").ToString) Then
