@@ -159,11 +159,11 @@ Partial Public Class frmKeHoachMonChiTietList_New
 
     Private Sub SetColInGridView()
         Try
-            ' The list is rebuilt from scratch, so columns made editable again in the settings
-            ' lose their read-only state.
-            mliColNotEdit.Clear()
-
             Dim mdt As DataTable = Connect.SelectTable($"SELECT * FROM {mTableFileName} WHERE UserID = '{gobjUser.UserID}'", False, CacheConnect.CacheExpiryTime.Medium)
+
+            ' The list is rebuilt from scratch once the settings are read, so columns made
+            ' editable again in the settings lose their read-only state.
+            mliColNotEdit.Clear()
             For Each r As DataRow In mdt.Rows
                 ' An empty or null isEdit leaves the column editable.
                 If Not String.IsNullOrEmpty(r("isEdit").ToString()) Then
