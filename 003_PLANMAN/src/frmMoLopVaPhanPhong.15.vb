@@ -317,9 +317,10 @@ WHERE c.Huy_lop = 0 AND a.Huy_dang_ky = 0 AND c.ID_lop_lt > 0 AND c.ID_lop_lt = 
     ''' </summary>
     Private Sub SetColInGridView()
         Try
-            ' The list is cleared first so that columns made editable again do not stay locked.
-            mliColNotEdit.Clear()
             Dim dt As DataTable = Connect.SelectTable($"SELECT * FROM {mTableFileName} WHERE UserID = '{gobjUser.UserID}'", False, CacheConnect.CacheExpiryTime.FiveMinutes)
+            ' The list is cleared once the settings are read so that columns made editable again
+            ' do not stay locked.
+            mliColNotEdit.Clear()
             For Each dr As DataRow In dt.Rows
                 ' A null isEdit leaves the column editable. Only an explicit False adds it to
                 ' mliColNotEdit.
