@@ -325,8 +325,8 @@ Public Class frmPhongHocDanhSach
     ''' </summary>
     Private Sub SetColInGridView()
         Try
-            mliColNotEdit.Clear()
             Dim dt As DataTable = ESSConnect.Connect.SelectTable($"SELECT * FROM {mTableFileName} WHERE UserID = '{gobjUser.UserID}'")
+            mliColNotEdit.Clear()
             For Each dr As DataRow In dt.Rows
                 If Not String.IsNullOrEmpty(dr("isEdit").ToString) Then
                     If dr("isEdit") = False Then
