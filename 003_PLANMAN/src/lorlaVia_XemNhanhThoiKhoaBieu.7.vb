@@ -287,10 +287,10 @@ Partial Public Class lorlaVia_XemNhanhThoiKhoaBieu
 
     Private Sub SetColInGridView()
         Try
-            ' The list is cleared first so that fields no longer marked read-only do not stay in
-            ' it.
-            mliColNotEdit.Clear()
             Dim tableFieldName As DataTable = Connect.SelectTable(String.Format("SELECT * FROM {0} WHERE UserID = '{1}'", mTableFileName, Replace(CStr(gobjUser.UserID), "'", "''")), False, CacheConnect.CacheExpiryTime.FiveMinutes)
+            ' The list is cleared once the settings are read so that fields no longer marked
+            ' read-only do not stay in it.
+            mliColNotEdit.Clear()
             For Each row As DataRow In tableFieldName.Rows
                 ' An empty isEdit leaves the field off the read-only list.
                 If Not String.IsNullOrEmpty(row.Item("isEdit").ToString()) Then
