@@ -16,9 +16,10 @@ Imports Newtonsoft.Json
 Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
     Private Sub SetColInGridView()
         Try
-            ' The list is cleared first so repeated calls do not pile up duplicate field names.
-            mliColNotEdit.Clear()
             Dim dtCol As DataTable = ESSConnect.Connect.SelectTable(String.Format("SELECT * FROM {0} WHERE UserID = '{1}'", mTableFileName, gobjUser.UserID), False)
+            ' The list is cleared once the settings are read so repeated calls do not pile up
+            ' duplicate field names.
+            mliColNotEdit.Clear()
             For Each r As DataRow In dtCol.Rows
                 ' An empty or DBNull isEdit counts as editable; only an explicit false marks the
                 ' field as locked.
