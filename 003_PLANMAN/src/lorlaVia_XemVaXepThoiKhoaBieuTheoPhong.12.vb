@@ -102,9 +102,10 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
 #Region "Set Cột hiển thị theo định dạng người dùng tự chỉnh sửa(ESS_Temp_ThietLapThongTinFieldName)"
     Private Sub SetColInGridView()
         Try
-            ' Cleared first so repeated calls do not pile up duplicate field names.
-            mliColNotEdit.Clear()
             Dim mdtFD As DataTable = Connect.SelectTable(String.Format("SELECT * FROM {0} WHERE UserID = '{1}'", mTableFileName, Convert.ToString(gobjUser.UserID).Replace("'", "''")), False, CacheConnect.CacheExpiryTime.FiveMinutes)
+            ' Cleared once the settings are read so repeated calls do not pile up duplicate field
+            ' names.
+            mliColNotEdit.Clear()
             For Each rF As DataRow In mdtFD.Rows
                 ' An empty isEdit is skipped, so only an explicit false marks a column as not
                 ' editable.
