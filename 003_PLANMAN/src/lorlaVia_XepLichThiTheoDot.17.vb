@@ -179,9 +179,9 @@ ORDER BY a.Ngay_thi, a.Tu_tiet, c.So_phong, a.Ten_lops "
     ''' </summary>
     Private Sub SetColInGridView()
         Try
-            mliColNotEdit.Clear()
             Dim dtThongTinFieldName As DataTable
             dtThongTinFieldName = Connect.SelectTable(String.Format("SELECT * FROM {0} WHERE UserID = '{1}'", mTableFileName, Replace(gobjUser.UserID, "'", "''")), False, CacheConnect.CacheExpiryTime.FiveMinutes)
+            mliColNotEdit.Clear()
             For Each drInfor As DataRow In dtThongTinFieldName.Rows
                 ' A null isEdit comes back as an empty string and is treated as editable.
                 If Not String.IsNullOrEmpty(drInfor("isEdit").ToString()) Then
