@@ -54,10 +54,10 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 #Region "Cấu hình cột hiển thị trong lưới"
     Private Sub SetColInGridView()
         Try
-            mliColNotEdit.Clear()
             ' Column settings are stored per user. Single quotes are doubled before the UserID is
             ' placed in the query, and the result is cached for five minutes.
             Dim dt As DataTable = Connect.SelectTable($"SELECT * FROM {mTableFileName} WHERE UserID = '{Replace(Convert.ToString(gobjUser.UserID), "'", "''")}'", False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
+            mliColNotEdit.Clear()
             For Each dr As DataRow In dt.Rows
                 If Not String.IsNullOrEmpty(dr("isEdit").ToString) Then
                     ' Only an explicit False in isEdit marks a field read-only. Empty values are
