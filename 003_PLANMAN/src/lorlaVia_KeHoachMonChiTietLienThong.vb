@@ -40,8 +40,8 @@ Public Class lorlaVia_KeHoachMonChiTietLienThong
                                                              " WHERE a.Ra_truong = 0  ORDER BY a.ID_he, a.ID_khoa, a.Khoa_hoc", False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
 
             luLop.Properties.DataSource = mLopHanhChinh.DefaultView.ToTable
-            luLop.Properties.ValueMember = "Ten_lop"
-            luLop.Properties.DisplayMember = "ID_lop"
+            luLop.Properties.ValueMember = "ID_lop"
+            luLop.Properties.DisplayMember = "Ten_lop"
             AddHandler luLop.CustomDisplayText, AddressOf luLop_CustomColumnDisplayText
             luLop.Properties.PopulateViewColumns()
             gridCheckLopHanhChinh = New GridCheckMarksSelection(luLop.Properties)
