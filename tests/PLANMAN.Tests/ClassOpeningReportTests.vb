@@ -231,7 +231,7 @@ Public Class ClassOpeningReportTests
     End Function
 
     ' The texts a report prints, page by page in reading order.
-    Private Shared Function Texts(r As DevExpress.XtraReports.UI.XtraReport) As List(Of String)
+    Friend Shared Function Texts(r As DevExpress.XtraReports.UI.XtraReport) As List(Of String)
         r.CreateDocument()
         Return r.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks.OrderBy(Function(b) b.Rect.Top).ThenBy(Function(b) b.Rect.Left)).
             Select(Function(b) b.Text).Where(Function(x) x <> "").ToList()

@@ -24,12 +24,6 @@ Public Class ReportTests
         End Try
     End Sub
 
-    ' The texts on a report's pages, after it is built.
-    Private Shared Function Texts(report As DevExpress.XtraReports.UI.XtraReport) As List(Of String)
-        report.CreateDocument()
-        Return report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).Select(Function(b) b.Text).ToList()
-    End Function
-
     ' The detailed subject plan: a class's row of periods a week adds its subjects' periods of each week, and the unit's
     ' total row adds the week's periods and the theory periods of all classes.
     <Fact>
@@ -51,7 +45,7 @@ Public Class ReportTests
         plan.Rows.Add(1, 30, 6, 1, 36, "Môn A", "7", Nothing)
         plan.Rows.Add(1, 20, 0, 1, 20, "Môn B", "5", "4")
         plan.Rows.Add(2, 25, 4, 1, 29, "Môn C", "3", Nothing)
-        Dim t = Texts(New rptKeHoachMonChiTiet(weeks, plan, "Học kỳ 1 năm học 2070-2071", "Đơn vị : Bộ môn thử", New DataTable))
+        Dim t = ClassOpeningReportTests.Texts(New rptKeHoachMonChiTiet(weeks, plan, "Học kỳ 1 năm học 2070-2071", "Đơn vị : Bộ môn thử", New DataTable))
         ' class 1's week 1, the unit's week 1 and the unit's theory periods
         Assert.Contains("12", t)
         Assert.Contains("15", t)
@@ -71,7 +65,7 @@ Public Class ReportTests
         exams.Rows.Add(7, "Thi A")
         exams.Rows.Add(7, "Thi B")
         exams.Rows.Add(8, "Thi C")
-        Dim t = Texts(New rptLichThiTongQuat(exams, weeks, "Kế hoạch thi tổng quát"))
+        Dim t = ClassOpeningReportTests.Texts(New rptLichThiTongQuat(exams, weeks, "Kế hoạch thi tổng quát"))
         Assert.Equal(1, t.Where(Function(x) x = "7").Count())
         Assert.Equal(1, t.Where(Function(x) x = "8").Count())
     End Sub
@@ -88,7 +82,7 @@ Public Class ReportTests
             exams.Rows.Add("Môn thi thử", "Ca sáng", "1-2", "Chín mươi phút", "Lớp thi thử", New Date(2070, 12, 1))
         Next
         Dim report As New rptLichThiBoMon(exams, "Kế hoạch thi tổng quát")
-        Dim t = Texts(report)
+        Dim t = ClassOpeningReportTests.Texts(report)
         Assert.True(report.Pages.Count > 1)
         Assert.Equal(1, t.Where(Function(x) x = "1").Count())
         Assert.Contains("70", t)
