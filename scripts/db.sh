@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Starts the local PostgreSQL that stands in for SQL Server (Debian's postgresql 15, data in .pgdata/, on 127.0.0.1
-# at the port of 003_PLANMAN/src/App.config) and loads the schema 003_PLANMAN/db through the stand-in provider.
+# at the port of PLANMAN/src/App.config) and loads the schema PLANMAN/db through the stand-in provider.
 # Idempotent: a running server is kept; the database is (re)created and loaded only when it is missing, when the
 # schema files (or the function translation) changed since the last load, or with --reset.
 set -euo pipefail
@@ -8,9 +8,9 @@ cd "$(dirname "$0")/.."
 root=$(pwd)
 bin=/usr/lib/postgresql/15/bin
 data="$root/.pgdata"
-port=$(grep -o 'Port=[0-9]*' 003_PLANMAN/src/App.config | head -1 | cut -d= -f2)
-db=$(grep -o 'Database=[A-Za-z0-9_]*' 003_PLANMAN/src/App.config | head -1 | cut -d= -f2)
-user=$(grep -o 'Username=[A-Za-z0-9_]*' 003_PLANMAN/src/App.config | head -1 | cut -d= -f2)
+port=$(grep -o 'Port=[0-9]*' PLANMAN/src/App.config | head -1 | cut -d= -f2)
+db=$(grep -o 'Database=[A-Za-z0-9_]*' PLANMAN/src/App.config | head -1 | cut -d= -f2)
+user=$(grep -o 'Username=[A-Za-z0-9_]*' PLANMAN/src/App.config | head -1 | cut -d= -f2)
 port=${port:-55432}; db=${db:-planman}; user=${user:-planman}
 reset=0; [ "${1:-}" = "--reset" ] && reset=1
 
@@ -34,7 +34,7 @@ if ! as_pg "$bin/pg_ctl" -D "$data" status >/dev/null 2>&1; then
 fi
 
 psql() { as_pg "$bin/psql" -h 127.0.0.1 -p "$port" -U "$user" -v ON_ERROR_STOP=1 -qtA "$@"; }
-stamp=$(cat 003_PLANMAN/db/*.sql stubs/SqlServer/TSqlFunctions.vb 2>/dev/null | sha1sum | cut -c1-40)
+stamp=$(cat PLANMAN/db/*.sql stubs/SqlServer/TSqlFunctions.vb 2>/dev/null | sha1sum | cut -c1-40)
 exists=$(psql -d postgres -c "SELECT 1 FROM pg_database WHERE datname = '$db'")
 loaded=""
 if [ "$exists" = 1 ]; then
@@ -45,7 +45,7 @@ if [ "$reset" = 1 ] || [ "$exists" != 1 ] || [ "$loaded" != "$stamp" ]; then
   psql -d postgres -c "CREATE DATABASE \"$db\" TEMPLATE template0 ENCODING 'UTF8'"
   loader=stubs/SqlServer/bin/Debug/SqlServer.exe
   [ -f "$loader" ] || dotnet build stubs/SqlServer/SqlServer.vbproj -nologo -v q >/dev/null
-  mono "$loader" "Host=127.0.0.1;Port=$port;Database=$db;Username=$user" 003_PLANMAN/db ||
+  mono "$loader" "Host=127.0.0.1;Port=$port;Database=$db;Username=$user" PLANMAN/db ||
     echo "db.sh: some schema batches failed (see above)" >&2
   psql -d "$db" -c "COMMENT ON SCHEMA public IS '$stamp'"
 fi

@@ -4,7 +4,7 @@ Imports ESSConnect
 Imports OfficeOpenXml
 Imports PLANMAN
 
-' Screens whose library (004_ESS) must store or give back what the screen hands it or reads, grouped by screen.
+' Screens whose library (ESS) must store or give back what the screen hands it or reads, grouped by screen.
 <Collection("Program")>
 Public Class LibraryResultTests
     Private Shared Function NewId(sql As String) As Integer
