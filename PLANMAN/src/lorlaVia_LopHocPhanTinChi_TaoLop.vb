@@ -519,7 +519,7 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                 Next
 
                 Thongbao("Đã tạo lớp thành công ")
-                ' The credit-class plan (302) reloads its period when Tag is "1".
+                ' The credit-class list that opened this form reloads its registration term when Tag is "1".
                 Me.Tag = "1"
 
             Else
