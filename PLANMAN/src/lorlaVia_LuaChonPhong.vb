@@ -10,7 +10,7 @@ Public Class lorlaVia_LuaChonPhong
    Private Sub lorlaVia_LuaChonPhong_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
       Try
          ' Every row starts unticked.
-         Dim dtTable As DataTable = Connect.SelectTable("SELECT CONVERT(BIT,0) AS Chon, * FROM dmPhongHoc", False, 5 * 60)
+         Dim dtTable As DataTable = Connect.SelectTable("SELECT CONVERT(BIT,0) AS Chon, * FROM dmPhongHoc", False, CacheConnect.CacheExpiryTime.FiveMinutes)
          grcDanhSach.DataSource = dtTable
       Catch ex As Exception
          Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
