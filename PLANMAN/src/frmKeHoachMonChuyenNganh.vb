@@ -293,8 +293,8 @@ Public Class frmKeHoachMonChuyenNganh
     ' A week's cell and the term's (K1/K2) hold the periods placed, which the group rows sum; they show them as lecture + practice ("7+3TH").
     Private Sub grvDanhSach_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles grvDanhSach.CustomColumnDisplayText
         If e.ListSourceRowIndex < 0 OrElse Not IsNumeric(e.Value) OrElse Not (e.Column.FieldName.StartsWith("T_") OrElse e.Column.FieldName.StartsWith("Hoc_ky_")) Then Exit Sub
-        Dim k = _BLL.SelectKeHoach(_dtSource.DefaultView(e.ListSourceRowIndex)("PLAN_KeHoachMonChuyenNganh_ID"))
-        e.DisplayText = If(e.Column.FieldName.StartsWith("T_"), k.SelectKeHoachChiTiet(CInt(e.Column.FieldName.Substring(2))).Noi_dung, k.Noi_dung)
+        Dim keHoach = _BLL.SelectKeHoach(_dtSource.DefaultView(e.ListSourceRowIndex)("PLAN_KeHoachMonChuyenNganh_ID"))
+        e.DisplayText = If(e.Column.FieldName.StartsWith("T_"), keHoach.SelectKeHoachChiTiet(CInt(e.Column.FieldName.Substring(2))).Noi_dung, keHoach.Noi_dung)
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click

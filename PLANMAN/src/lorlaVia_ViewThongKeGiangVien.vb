@@ -95,14 +95,14 @@ Partial Public Class lorlaVia_ViewThongKeGiangVien
     ''' </summary>
     Friend Shared Sub VeThongKe(ByVal Json As String, ByVal field As String, ByVal chartBar As DevExpress.XtraCharts.ChartControl,
                                 ByVal chartLine As DevExpress.XtraCharts.ChartControl, ByVal title As String)
-        Dim o = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Newtonsoft.Json.Linq.JObject)(Json)
-        If o Is Nothing OrElse o("Data") Is Nothing Then Return
+        Dim thongKe = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Newtonsoft.Json.Linq.JObject)(Json)
+        If thongKe Is Nothing OrElse thongKe("Data") Is Nothing Then Return
         For Each chart In {chartBar, chartLine}
             chart.Series.Clear()
             Dim serie As New DevExpress.XtraCharts.Series(field, If(chart Is chartBar, DevExpress.XtraCharts.ViewType.Bar, DevExpress.XtraCharts.ViewType.Line))
             serie.ArgumentScaleType = DevExpress.XtraCharts.ScaleType.Qualitative
             serie.LabelsVisibility = DevExpress.Utils.DefaultBoolean.True
-            For Each item In o("Data")
+            For Each item In thongKe("Data")
                 serie.Points.Add(New DevExpress.XtraCharts.SeriesPoint(item(field).ToString(), New Double() {CDbl(item("So_lan"))}))
             Next
             chart.Series.Add(serie)
