@@ -250,7 +250,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
                             dr("Tin_chi") = kenh_chitiet("Tin_chi")
                             dr("Tong_tiet") = kenh_chitiet("Tong_tiet")
                             ' So_lop starts at 1 for the plan that creates the row and is raised
-                            ' in step 261.
+                            ' below, when a later plan of the same pair matches the row's weeks.
                             dr("So_lop") = 1
                             dr("Ten_lop") = kenh_chitiet("Ten_lop")
                             dr("Si_so") = kenh_chitiet("Si_so")
