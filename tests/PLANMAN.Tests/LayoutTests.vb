@@ -3,7 +3,7 @@ Imports ESSConnect
 Imports PLANMAN
 Imports DevExpress.XtraBars
 
-' Layout at 1280x800 (issue 31): the controls a job needs lie inside their form, and a click on them reaches them.
+' Layout at 1280x800: the controls a job needs lie inside their form, and a click on them reaches them.
 <Collection("Program")>
 Public Class LayoutTests
     Private Shared Function NewId(sql As String) As Integer

@@ -3,7 +3,7 @@ Imports Xunit
 Imports ESSConnect
 Imports PLANMAN
 
-' Jobs that the schema (PLANMAN/db) must carry (issue 33): the exam plan's rooms, parent and child subjects, and the
+' Jobs that the schema (PLANMAN/db) must carry: the exam plan's rooms, parent and child subjects, and the
 ' system parameters shipped with it.
 <Collection("Program")>
 Public Class SchemaJobTests

@@ -2,7 +2,7 @@ Imports Xunit
 Imports ESSConnect
 Imports PLANMAN
 
-' Buttons of the lorlaVia A-J screens opened from a caller (issue 18 audit): each job pressed once.
+' Buttons of the lorlaVia A-J screens opened from a caller: each job pressed once.
 <Collection("Program")>
 Public Class ScreenAuditTests
     Private Shared ReadOnly Year As Integer = Date.Today.Year + 4

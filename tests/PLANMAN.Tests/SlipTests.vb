@@ -3,7 +3,7 @@ Imports Xunit
 Imports ESSConnect
 Imports PLANMAN
 
-' Slips in the program's own handlers (issue 29): lecturer ids are GUID text, the staff list's status update, the report
+' Slips in the program's own handlers: lecturer ids are GUID text, the staff list's status update, the report
 ' layout's landscape switch, and the period scheduling through the scheduling service.
 <Collection("Program")>
 Public Class SlipTests

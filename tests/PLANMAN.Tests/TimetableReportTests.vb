@@ -2,7 +2,7 @@ Imports Xunit
 Imports ESSConnect
 Imports PLANMAN
 
-' The timetable screens' print buttons (issue 22): each shows its report in the preview with the rows the test made; and the
+' The timetable screens' print buttons: each shows its report in the preview with the rows the test made; and the
 ' week jobs of the screen they print from.
 <Collection("Program")>
 Public Class TimetableReportTests
