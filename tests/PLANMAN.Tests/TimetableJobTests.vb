@@ -480,15 +480,15 @@ Public Class TimetableJobTests
         Dim km = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
         Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich) VALUES (" & km & ", " & ids(4) & ", " & mon & ", " & ids(2) & ", -1, -1, 2, 0, 1, 0)")
         Try
-            Dim us4 As New ESS.Bussines.Xep_ThoiKhoaBieu_BLL(ids(2), 1, "2091-2092")
-            Using frm As New frmLich_lop(us4, 0, "Tuần 2"), answer As New Dialogs()
+            Dim schedule As New ESS.Bussines.Xep_ThoiKhoaBieu_BLL(ids(2), 1, "2091-2092")
+            Using frm As New frmLich_lop(schedule, 0, "Tuần 2"), answer As New Dialogs()
                 frm.Show()
                 frm.cmdSuKien_LopGhep.PerformClick()
-                Assert.Equal(1, us4.So_su_kien())
+                Assert.Equal(1, schedule.So_su_kien())
                 ' the event grid's first event (STT 0) is pressed
                 frm.GetType().GetField("_stt", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, CInt(frm.fgSK(1, "STT")))
                 frm.cmdSuKien_LopGhep.PerformClick()
-                Assert.Equal(2, us4.So_su_kien())
+                Assert.Equal(2, schedule.So_su_kien())
                 Assert.Equal(2, frm.fgSK.Rows.Count - frm.fgSK.Rows.Fixed)
                 Assert.True(frm.Changed)
             End Using
