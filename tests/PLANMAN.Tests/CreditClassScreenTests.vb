@@ -86,8 +86,8 @@ Public Class CreditClassScreenTests
     ' TC-K, of a subject open to one faculty); the class picked in the tree is opened to the ticked one.
     <Fact>
     Public Sub DistributingByClass_OpensTheTickedCreditClassToThePickedClass()
-        Dim cn = Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'TC-CN')")
-        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC-K', N'TC Môn của khoa')")
+        Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'TC-CN')")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC-K', N'TC Môn của khoa')")
         Try
             Run(Sub(f)
                     Dim d = TryCast(f, lorlaVia_PhamViDangKyLop)
@@ -101,7 +101,7 @@ Public Class CreditClassScreenTests
                 End Sub,
                 Sub(frm, k)
                     Connect.Execute("UPDATE STU_Lop SET ID_khoa = 0, ID_dt = 0, ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & k("lop"))
-                    Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi) VALUES (" & k("ky") & ", " & mon & ", 2)")
+                    Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi) VALUES (" & k("ky") & ", " & mon & ", 2)")
                     Connect.Execute("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & montc & ", N'TC-K', 1, 0)")
                     Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & montc & ", " & k("he") & ", 2099, 7, 0, 0)")
                     frm.cmdPhanBoLopTinChi_TheoLop.PerformClick()
@@ -122,9 +122,9 @@ Public Class CreditClassScreenTests
     ' faculty picked narrow its class list to that faculty's classes.
     <Fact>
     Public Sub ClassToolbar_PickingAFaculty_ListsOnlyItsClasses()
-        Dim he = Id("INSERT INTO dmHe (Ten_he) VALUES (N'TB-Hệ')")
-        Dim khoa = {Id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'TB-Khoa 1')"), Id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'TB-Khoa 2')")}
-        Dim lops = khoa.Select(Function(kh, i) Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Ra_truong) VALUES (N'TB-Lớp" & i & "', " & he & ", " & kh & ", 2031, 0)")).ToArray()
+        Dim he = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'TB-Hệ')")
+        Dim khoa = {NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'TB-Khoa 1')"), NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'TB-Khoa 2')")}
+        Dim lops = khoa.Select(Function(kh, i) NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Ra_truong) VALUES (N'TB-Lớp" & i & "', " & he & ", " & kh & ", 2031, 0)")).ToArray()
         Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'TB-SV0', " & lops(0) & ", 0), (N'TB-SV1', " & lops(1) & ", 0)")
         Try
             Assert.True(Program.SignIn("admin"))
@@ -146,7 +146,7 @@ Public Class CreditClassScreenTests
 
     Private Const GV As String = "E0000000-0000-0000-0000-0000000000E1"
 
-    Private Shared Function Id(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -156,14 +156,14 @@ Public Class CreditClassScreenTests
     Private Shared Sub Run305(act As Action(Of Form), job As Action(Of lorlaVia_KeHoachGiangDay_LopTinCHi, Dictionary(Of String, Integer), ModalForms))
         Dim y As Integer = Date.Today.Year + 3
         Dim k As New Dictionary(Of String, Integer)
-        k("ky") = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & y & "-" & (y + 1) & "', 1, '" & y & "-09-03', '" & y & "-12-30')")
-        k("bm") = Id("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn KG', 0)")
-        k("mon") = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'KG-M1', N'Môn kế hoạch', " & k("bm") & ")")
-        k("montc") = Id("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Thuc_hanh, Ky_hieu_lop_tc) VALUES (" & k("mon") & ", " & k("ky") & ", 3, 30, 15, N'KG-M1')")
-        k("ltc") = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, So_sv_min, So_sv_max, Huy_lop) VALUES (" & k("montc") & ", N'KG-M1-01', 1, 20, 60, 0)")
+        k("ky") = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & y & "-" & (y + 1) & "', 1, '" & y & "-09-03', '" & y & "-12-30')")
+        k("bm") = NewId("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn KG', 0)")
+        k("mon") = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'KG-M1', N'Môn kế hoạch', " & k("bm") & ")")
+        k("montc") = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Thuc_hanh, Ky_hieu_lop_tc) VALUES (" & k("mon") & ", " & k("ky") & ", 3, 30, 15, N'KG-M1')")
+        k("ltc") = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, So_sv_min, So_sv_max, Huy_lop) VALUES (" & k("montc") & ", N'KG-M1-01', 1, 20, 60, 0)")
         Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & k("ltc") & ", 2, 1, 3, '" & y & "-09-03', '" & y & "-12-16')")
-        k("cn") = Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'KG-CN')")
-        k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Ra_truong) VALUES (N'KG-Lớp', 1, 0, " & y & ", " & k("cn") & ", 0, 0)")
+        k("cn") = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'KG-CN')")
+        k("lop") = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Ra_truong) VALUES (N'KG-Lớp', 1, 0, " & y & ", " & k("cn") & ", 0, 0)")
         Connect.Execute("INSERT INTO PLAN_PhamViDangKyLop_TC (ID_lop_tc, ID_lop) VALUES (" & k("ltc") & ", " & k("lop") & ")")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'" & GV & "', N'KG-GV', N'KG Giảng viên', " & k("bm") & ", 1)")
         Try
@@ -214,7 +214,7 @@ Public Class CreditClassScreenTests
     ' other class KG-M1-02 of that subject (as ticked by default) and offers KG-M2-01; the ticked one is opened to the class.
     <Fact>
     Public Sub DistributingTheCreditClasses_OpensTheTickedOneToThePickedClass()
-        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KG-M2', N'Môn kế hoạch 2')")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KG-M2', N'Môn kế hoạch 2')")
         Dim ltc As Integer = 0
         Try
             Run305(Sub(f)
@@ -228,8 +228,8 @@ Public Class CreditClassScreenTests
                    End Sub,
                    Sub(frm, k, answer)
                        Connect.Execute("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & k("montc") & ", N'KG-M1-02', 2, 0)")
-                       Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & mon & ", " & k("ky") & ", 2)")
-                       ltc = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & montc & ", N'KG-M2-01', 1, 0)")
+                       Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & mon & ", " & k("ky") & ", 2)")
+                       ltc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & montc & ", N'KG-M2-01', 1, 0)")
                        frm.cmdPhanBo_LopTinChi.PerformClick()
                        Assert.Equal(1, Count("PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & ltc & " AND ID_lop = " & k("lop")))
                    End Sub)
@@ -274,7 +274,7 @@ Public Class CreditClassScreenTests
     ' picked in the tree, and moves to the lower list under that programme's intake and major.
     <Fact>
     Public Sub DistributingByMajor_AddsThePickedProgrammeToTheTickedClass()
-        Dim dt = Id("INSERT INTO PLAN_ChuongTrinhDaoTao (Ghi_chu) VALUES (N'CTĐT KG')")
+        Dim dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (Ghi_chu) VALUES (N'CTĐT KG')")
         Try
             Run305(Sub(f)
                        Dim d = TryCast(f, lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi)
@@ -302,7 +302,7 @@ Public Class CreditClassScreenTests
     ' The plan's three timetable views (by room, by lecturer, by credit class) open in the main window on the term's session.
     <Fact>
     Public Sub TimetableViews_ShowTheTermsSession()
-        Dim room = Id("INSERT INTO dmPhongHoc (So_phong) VALUES (N'KG-P1')")
+        Dim room = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'KG-P1')")
         Try
             Run305(Nothing, Sub(frm, k, answer)
                                 Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_phong = " & room & ", ID_cb = N'" & GV & "' WHERE ID_lop_tc = " & k("ltc"))
@@ -334,14 +334,14 @@ Public Class CreditClassScreenTests
     ' department of faculty Khoa KG), not KG-M1-01.
     <Fact>
     Public Sub FacultyChosenWithACohort_ListsOnlyThatFacultysClasses()
-        Dim khoa = Id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa KG')")
-        Dim bm = Id("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn KG3', " & khoa & ")")
-        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'KG-M3', N'Môn kế hoạch 3', " & bm & ")")
+        Dim khoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa KG')")
+        Dim bm = NewId("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn KG3', " & khoa & ")")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'KG-M3', N'Môn kế hoạch 3', " & bm & ")")
         Dim ltc As Integer = 0
         Try
             Run305(Nothing, Sub(frm, k, answer)
-                                Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Ky_hieu_lop_tc) VALUES (" & mon & ", " & k("ky") & ", 2, 30, N'KG-M3')")
-                                ltc = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, So_sv_min, So_sv_max, Huy_lop) VALUES (" & montc & ", N'KG-M3-01', 1, 20, 60, 0)")
+                                Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi, Ly_thuyet, Ky_hieu_lop_tc) VALUES (" & mon & ", " & k("ky") & ", 2, 30, N'KG-M3')")
+                                ltc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, So_sv_min, So_sv_max, Huy_lop) VALUES (" & montc & ", N'KG-M3-01', 1, 20, 60, 0)")
                                 Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & ltc & ", 3, 1, 3, '" & (Date.Today.Year + 3) & "-09-03', '" & (Date.Today.Year + 3) & "-12-16')")
                                 Connect.Execute("INSERT INTO PLAN_PhamViDangKyLop_TC (ID_lop_tc, ID_lop) VALUES (" & ltc & ", " & k("lop") & ")")
                                 frm.cmbKhoa_hoc.SelectedValue = Date.Today.Year + 3
@@ -407,7 +407,7 @@ Public Class CreditClassScreenTests
                        d.cmdRemove.PerformClick()
                    End Sub,
                    Sub(frm, k, answer)
-                       lop2 = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Ra_truong) VALUES (N'KG-Lớp2', 1, 0, " & (Date.Today.Year + 3) & ", " & k("cn") & ", 0, 0)")
+                       lop2 = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Ra_truong) VALUES (N'KG-Lớp2', 1, 0, " & (Date.Today.Year + 3) & ", " & k("cn") & ", 0, 0)")
                        frm.cmdPhanBo_LopTinChi.PerformClick()
                        Assert.Equal(0, Count("PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc = " & k("ltc")))
                    End Sub)

@@ -5,7 +5,7 @@ Imports PLANMAN
 ' The print items of the credit timetable screen (menu 203): each shows the term's credit class made by the test.
 <Collection("Program")>
 Public Class CreditTimetableReportTests
-    Private Shared Function Ins(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -16,13 +16,13 @@ Public Class CreditTimetableReportTests
     Private Shared Function MakeData(ByRef ids As Integer(), ByRef tc As Integer(), ByRef gv As String) As Integer()
         ids = TimetableGridTests.MakePlan(2029)
         tc = TimetableScreenTests.MakeCreditClass(ids)
-        Dim khoa = Ins("INSERT INTO dmKhoa (Ma_khoa, Ten_khoa) VALUES (N'K-G', N'Khoa Kỹ thuật G')")
-        Dim bm = Ins("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn Mạng G', " & khoa & ")")
-        Dim cn = Ins("INSERT INTO dmChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (N'CN-G', N'Mạng máy tính G')")
-        Dim cs = Ins("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so, Dia_chi) VALUES (N'CS-G', N'Cơ sở G', N'Số 1 phố G')")
-        Dim dt = Ins("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, Khoa_hoc) VALUES (" & ids(3) & ", 2091)")
-        Dim nha = Ins("INSERT INTO dmToaNha (ID_co_so, Ten_nha) VALUES (" & cs & ", N'Nhà G')")
-        Dim tang = Ins("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng G')")
+        Dim khoa = NewId("INSERT INTO dmKhoa (Ma_khoa, Ten_khoa) VALUES (N'K-G', N'Khoa Kỹ thuật G')")
+        Dim bm = NewId("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn Mạng G', " & khoa & ")")
+        Dim cn = NewId("INSERT INTO dmChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (N'CN-G', N'Mạng máy tính G')")
+        Dim cs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so, Dia_chi) VALUES (N'CS-G', N'Cơ sở G', N'Số 1 phố G')")
+        Dim dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, Khoa_hoc) VALUES (" & ids(3) & ", 2091)")
+        Dim nha = NewId("INSERT INTO dmToaNha (ID_co_so, Ten_nha) VALUES (" & cs & ", N'Nhà G')")
+        Dim tang = NewId("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng G')")
         gv = Guid.NewGuid().ToString()
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, SDT, ID_bm, id_khoa) VALUES (N'" & gv & "', N'GV-G', N'Nguyễn Văn Giảng', N'0900', " & bm & ", " & khoa & ")")
         Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & gv & "', N'SV-G', N'Sinh viên G')")
@@ -34,7 +34,7 @@ Public Class CreditTimetableReportTests
         Connect.Execute("UPDATE dmPhongHoc SET ID_co_so = " & cs & ", ID_nha = " & nha & ", ID_tang = " & tang & ", Suc_chua = 40 WHERE ID_phong = " & tc(4))
         Connect.Execute("UPDATE STU_Lop SET ID_khoa = " & khoa & ", ID_chuyen_nganh = " & cn & ", ID_co_so_dt = " & cs & ", ID_dt = " & dt & ", Nien_khoa = N'2091-2095' WHERE ID_lop = " & ids(4))
         Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_cb = N'" & gv & "', Loai_tiet = 1 WHERE ID_lop_tc = " & tc(3))
-        Dim gio = Ins("INSERT INTO dmGioHoc (Ca, Tiet, Gio_bat_dau, Gio_ket_thuc) VALUES (0, 0, N'07:00', N'07:50')")
+        Dim gio = NewId("INSERT INTO dmGioHoc (Ca, Tiet, Gio_bat_dau, Gio_ket_thuc) VALUES (0, 0, N'07:00', N'07:50')")
         For t = 1 To 5
             Connect.Execute("INSERT INTO dmGioHoc (Ca, Tiet, Gio_bat_dau, Gio_ket_thuc) VALUES (" & (t \ 3) & ", " & t & ", N'0" & (7 + t) & ":00', N'0" & (7 + t) & ":50')")
         Next
@@ -336,8 +336,8 @@ Public Class CreditTimetableReportTests
     Public Sub KiemTraLichTrung_ListsARoomClashWithALaterStartingSessionOfAClassNotChosen()
         Dim ids = TimetableGridTests.MakePlan(2029)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
-        Dim lop2 = Ins("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, 0)")
-        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & tc(2) & ", N'TKB-TC.2', N'" & lop2 & "', 2, 0, 0, 0)")
+        Dim lop2 = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, 0)")
+        Dim ltc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & tc(2) & ", N'TKB-TC.2', N'" & lop2 & "', 2, 0, 0, 0)")
         Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & ltc & ", 1, 2, 2, 1, 1, 2029, 2029, " & tc(4) & ", '2029-09-04', '2029-09-04')")
         Dim clashes As String = Nothing
         Try
@@ -366,8 +366,8 @@ Public Class CreditTimetableReportTests
     Public Sub LichTrungNgayNghiLe_ListsTheSessionsOfTheChosenClass_OrOfEveryClassWhenNoneIsChosen()
         Dim ids = TimetableGridTests.MakePlan(2029)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
-        Dim lop2 = Ins("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, 0)")
-        Dim nghi = Ins("INSERT INTO PLAN_NgayNghiLe (Ten_ngay_nghi_le, Tu_ngay, Den_ngay) VALUES (N'Nghỉ G', '2029-09-04', '2029-09-04')")
+        Dim lop2 = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, 0)")
+        Dim nghi = NewId("INSERT INTO PLAN_NgayNghiLe (Ten_ngay_nghi_le, Tu_ngay, Den_ngay) VALUES (N'Nghỉ G', '2029-09-04', '2029-09-04')")
         ' the third class has no administrative class
         Dim sessions = {ids(4), lop2, 0}.Select(Function(l, i) New ESS.Bussines.Su_kienModel With {.ID = i + 1, .ID_lop_tc = i + 1, .ID_lops = If(l = 0, New List(Of Integer), New List(Of Integer) From {l}), .ID_cb = "0", .Thu = 1, .Tiet = 0, .So_tiet = 3, .Tu_tuan = 1, .Den_tuan = 2, .isXep = True}).ToList()
         Dim classes = {"TKB-TC.1", "TKB-TC.2", "TKB-TC.3"}.Select(Function(n, i) New ESS.Bussines.LopTinChiModel With {.ID_lop_tc = i + 1, .Ten_lop_tc = n}).ToList()

@@ -6,7 +6,7 @@ Imports PLANMAN
 ' of a registration period.
 <Collection("Program")>
 Public Class RegistrationTests
-    Private Shared Function Id(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -14,20 +14,20 @@ Public Class RegistrationTests
     ' and its credit class (40 places) meeting Thứ 2 periods 1-3.
     Friend Shared Function MakeData() As Dictionary(Of String, Integer)
         Dim k As New Dictionary(Of String, Integer)
-        k("he") = Id("INSERT INTO dmHe (Ten_he) VALUES (N'DK-Hệ')")
-        k("khoa") = Id("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'DK-Khoa')")
-        k("cn") = Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN')")
-        k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Tinh_chat, Ra_truong) VALUES (N'DK-Lớp', " & k("he") & ", " & k("khoa") & ", 2099, " & k("cn") & ", 99901, 0, 0)")
+        k("he") = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'DK-Hệ')")
+        k("khoa") = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'DK-Khoa')")
+        k("cn") = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN')")
+        k("lop") = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt, Tinh_chat, Ra_truong) VALUES (N'DK-Lớp', " & k("he") & ", " & k("khoa") & ", 2099, " & k("cn") & ", 99901, 0, 0)")
         For i As Integer = 1 To 2
             Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'DK-SV" & i & "', N'DK" & i & "', N'Sinh viên thử " & i & "')")
             Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai, ID_dt_sv) VALUES (N'DK-SV" & i & "', " & k("lop") & ", 0, 99901)")
         Next
-        k("ky") = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2099-2100', 1, '2099-09-01', '2099-12-31')")
-        k("mon") = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'DK-M', N'DK Cơ sở dữ liệu')")
+        k("ky") = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2099-2100', 1, '2099-09-01', '2099-12-31')")
+        k("mon") = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'DK-M', N'DK Cơ sở dữ liệu')")
         Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (99901, " & k("mon") & ", 1, 3)")
-        k("montc") = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & k("ky") & ", " & k("mon") & ", 3, N'DK-M')")
+        k("montc") = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & k("ky") & ", " & k("mon") & ", 3, N'DK-M')")
         Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & k("montc") & ", 0, 0, 0, 0, 0)")
-        k("ltc") = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_max, ID_lops) VALUES (" & k("montc") & ", N'DK-L1', 1, 0, 0, 0, 40, N'" & k("lop") & "')")
+        k("ltc") = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_max, ID_lops) VALUES (" & k("montc") & ", N'DK-L1', 1, 0, 0, 0, 40, N'" & k("lop") & "')")
         Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Ca_hoc, Tu_ngay, Den_ngay) VALUES (" & k("ltc") & ", 0, 0, 3, 0, '2099-09-01', '2099-12-31')")
         Return k
     End Function
@@ -85,8 +85,8 @@ Public Class RegistrationTests
     ' The class tree groups the classes of an intake under one node per speciality, whatever their names.
     <Fact>
     Public Sub ChoNhieu_ClassTreeHasOneNodePerSpecialityOfAnIntake()
-        Dim he = Id("INSERT INTO dmHe (Ten_he) VALUES (N'DK-Hệ')")
-        Dim cn = {Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN1')"), Id("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN2')")}
+        Dim he = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'DK-Hệ')")
+        Dim cn = {NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN1')"), NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'DK-CN2')")}
         Try
             For i As Integer = 1 To 3
                 Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, Ra_truong) VALUES (N'DK-A" & i & "', " & he & ", 1, 2099, " & cn(1 - i Mod 2) & ", 0)")
@@ -162,11 +162,11 @@ Public Class RegistrationTests
     Public Sub MoKhoaTKB_ApprovesTheTickedRequestsOfThePeriod()
         Dim year As Integer = Date.Now.Year + 5
         Dim namHoc As String = year & "-" & (year + 1)
-        Dim kh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
-        Dim ky = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '2030-09-01', '2030-12-31')")
+        Dim kh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '2030-09-01', '2030-12-31')")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'DK-GV', N'DK-GV', N'Giảng viên yêu cầu')")
-        Dim r1 = Id("INSERT INTO Plan_DangKyMoKhoaTKB (Ky_dang_ky, ID_cb_yeu_cau, Noi_dung, Duyet) VALUES (" & ky & ", N'DK-GV', N'Mở 1', 0)")
-        Dim r2 = Id("INSERT INTO Plan_DangKyMoKhoaTKB (Ky_dang_ky, ID_cb_yeu_cau, Noi_dung, Duyet) VALUES (" & ky & ", N'DK-GV', N'Mở 2', 0)")
+        Dim r1 = NewId("INSERT INTO Plan_DangKyMoKhoaTKB (Ky_dang_ky, ID_cb_yeu_cau, Noi_dung, Duyet) VALUES (" & ky & ", N'DK-GV', N'Mở 1', 0)")
+        Dim r2 = NewId("INSERT INTO Plan_DangKyMoKhoaTKB (Ky_dang_ky, ID_cb_yeu_cau, Noi_dung, Duyet) VALUES (" & ky & ", N'DK-GV', N'Mở 2', 0)")
         Try
             Assert.True(Program.SignIn("admin"))
             Using answer As New Dialogs("OK"), frm As New lorlaVia_DangKyMoKhoaTKB()
@@ -234,7 +234,7 @@ Public Class RegistrationTests
     Friend Shared Function OpenTheoKeHoach(k As Dictionary(Of String, Integer), Optional frm As lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach = Nothing) As lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
         Dim year As Integer = Date.Now.Year + 5
         Connect.Execute("UPDATE PLAN_HocKyDangKy_TC SET Nam_hoc = N'" & year & "-" & (year + 1) & "' WHERE Ky_dang_ky = " & k("ky"))
-        k("kh") = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
+        k("kh") = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
         Assert.True(Program.SignIn("admin"))
         If frm Is Nothing Then frm = New lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach()
         frm.Show()
@@ -310,7 +310,7 @@ Public Class RegistrationTests
     <Fact>
     Public Sub TheoKeHoach_DeletesTheRegistrationAndFreesThePlaceOfItsLinkedClass()
         Dim k = MakeData()
-        Dim con = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_max, Cho_trong, ID_lop_con) VALUES (" & k("montc") & ", N'DK-L1-C', 2, 0, 0, 0, 40, 39, " & k("ltc") & ")")
+        Dim con = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_max, Cho_trong, ID_lop_con) VALUES (" & k("montc") & ", N'DK-L1-C', 2, 0, 0, 0, 40, 39, " & k("ltc") & ")")
         Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Rut_bot_hoc_phan, Duyet) VALUES (N'DK-SV1', " & k("ltc") & ", 0, 0, 1), (N'DK-SV1', " & con & ", 0, 0, 1)")
         Try
             Using answer As New Dialogs("Yes"), frm = OpenTheoKeHoach(k)

@@ -7,7 +7,7 @@ Imports PLANMAN
 ' and exams; and the two rewrites of the SQL Server stand-in that its query needs.
 <Collection("Program")>
 Public Class RoomWeekScheduleTests
-    Private Shared Function Ins(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -18,8 +18,8 @@ Public Class RoomWeekScheduleTests
     Public Sub Tai_ShowsTheRoomsPeriodsInUseOnEachDay_Xuat_SavesThem()
         Dim ids = TimetableGridTests.MakePlan(2029)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
-        Dim cs = Ins("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'CS-LP', N'Cơ sở LP')")
-        Dim gio = Ins("INSERT INTO dmGioHoc (Ca, Tiet) VALUES (0, 0)")
+        Dim cs = NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'CS-LP', N'Cơ sở LP')")
+        Dim gio = NewId("INSERT INTO dmGioHoc (Ca, Tiet) VALUES (0, 0)")
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "lich-phong-" & Guid.NewGuid().ToString("N") & ".xlsx")
         Try
             For t = 1 To 5
@@ -58,7 +58,7 @@ Public Class RoomWeekScheduleTests
 
     <Fact>
     Public Sub SelfReferencingCte_RunsAsRecursive()
-        Dim id = Ins("INSERT INTO PLAN_MuonPhongHoc (ID_phong, Ngay_muon, Ngay_tra) VALUES (0, '2029-09-06', '2029-09-08')")
+        Dim id = NewId("INSERT INTO PLAN_MuonPhongHoc (ID_phong, Ngay_muon, Ngay_tra) VALUES (0, '2029-09-06', '2029-09-08')")
         Try
             Dim dt = Connect.SelectTable("WITH tableMuonPhong AS ( (SELECT ID_muonphong AS ID, a.Ngay_muon Tu_ngay FROM PLAN_MuonPhongHoc a WHERE a.ID_muonphong = " & id & ") " &
                                          "UNION ALL (SELECT ID, DATEADD(DAY, 1, Tu_ngay) AS Tu_ngay FROM tableMuonPhong WHERE DATEADD(DAY, 1, Tu_ngay) <= (SELECT Ngay_tra FROM PLAN_MuonPhongHoc WHERE ID_muonphong = tableMuonPhong.ID)) ) " &
@@ -83,7 +83,7 @@ Public Class RoomWeekScheduleTests
 
     <Fact>
     Public Sub NullColumnOfCte_TakesTheSchemasType()
-        Dim id = Ins("INSERT INTO TCT_DotThi_Phong (ID_phong, Ngay_thi) VALUES (0, '2029-09-08')")
+        Dim id = NewId("INSERT INTO TCT_DotThi_Phong (ID_phong, Ngay_thi) VALUES (0, '2029-09-08')")
         Try
             Dim dt = Connect.SelectTable("WITH tableMuonPhong AS (SELECT 0 ID, NULL Tu_ngay_dk) SELECT * FROM tableMuonPhong UNION ALL (SELECT a.ID_dot_thi_phong, a.Ngay_thi FROM TCT_DotThi_Phong a WHERE a.ID_dot_thi_phong = " & id & ") ORDER BY ID")
             Assert.Equal(DBNull.Value, dt.Rows(0)("Tu_ngay_dk"))

@@ -7,7 +7,7 @@ Imports PLANMAN
 ' system parameters shipped with it.
 <Collection("Program")>
 Public Class SchemaJobTests
-    Private Shared Function Id(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -16,11 +16,11 @@ Public Class SchemaJobTests
     Public Sub KeHoachThiTongHop_DetailListsTheTermsExamPlanWithItsRooms()
         Dim year As Integer = Date.Today.Year + 2
         Dim namHoc As String = year & "-" & (year + 1)
-        Dim ky = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '" & year & "-09-01', '" & year & "-12-31')")
-        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SJ-THI', N'Môn kế hoạch thi')")
-        Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & ky & ", " & mon & ", 3, N'SJ-THI')")
-        Dim lop = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & montc & ", N'SJ-THI-01', 1, 0)")
-        Dim thi = Id("INSERT INTO MARK_TochucThi_TC (Hoc_ky, Nam_hoc, ID_mon_tc, ID_mon, Dot_thi, Lan_thi, Ngay_thi) VALUES (1, N'" & namHoc & "', " & montc & ", " & mon & ", 1, 1, '" & year & "-12-20')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & namHoc & "', 1, '" & year & "-09-01', '" & year & "-12-31')")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SJ-THI', N'Môn kế hoạch thi')")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & ky & ", " & mon & ", 3, N'SJ-THI')")
+        Dim lop = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & montc & ", N'SJ-THI-01', 1, 0)")
+        Dim thi = NewId("INSERT INTO MARK_TochucThi_TC (Hoc_ky, Nam_hoc, ID_mon_tc, ID_mon, Dot_thi, Lan_thi, Ngay_thi) VALUES (1, N'" & namHoc & "', " & montc & ", " & mon & ", 1, 1, '" & year & "-12-20')")
         Connect.Execute("INSERT INTO MARK_ToChucThiPhong_TC (ID_thi_main, ID_thi_ke_hoach, Ten_phong, So_sv) VALUES (" & thi & ", " & thi & ", N'SJ-P1', 30), (" & thi & ", " & thi & ", N'SJ-P2', 25)")
         Try
             Assert.True(Program.SignIn("admin"))
@@ -54,9 +54,9 @@ Public Class SchemaJobTests
     ' Menu 604 → "Thêm": two subjects dropped one after the other from the catalogue become children of one parent.
     <Fact>
     Public Sub MonChaCon_TakesTwoChildrenUnderOneParent()
-        Dim cha = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'SJ-CHA', N'Môn cha hai con', 4)")
-        Dim con1 = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'SJ-CON1', N'Môn con một', 2)")
-        Dim con2 = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'SJ-CON2', N'Môn con hai', 2)")
+        Dim cha = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'SJ-CHA', N'Môn cha hai con', 4)")
+        Dim con1 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'SJ-CON1', N'Môn con một', 2)")
+        Dim con2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'SJ-CON2', N'Môn con hai', 2)")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim catalogue As New List(Of String), children As New List(Of String)

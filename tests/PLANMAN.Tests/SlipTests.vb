@@ -7,7 +7,7 @@ Imports PLANMAN
 ' layout's landscape switch, and the period scheduling through the scheduling service.
 <Collection("Program")>
 Public Class SlipTests
-    Private Shared Function Id(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -78,14 +78,14 @@ Public Class SlipTests
     <Fact>
     Public Sub LopVaLichBoSungKienThuc_UpdatingASession_KeepsItsLecturer()
         Dim year As Integer = Date.Today.Year + 3
-        Dim idKh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
-        Dim ky = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & year & "-" & (year + 1) & "', 1, '2030-07-01', '2030-07-21', 1, 3)")
-        Dim idMon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M1', N'Môn bổ sung có giảng viên')")
-        Dim monTc = Id("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & idMon & ", " & ky & ", 2)")
-        Dim lopTc = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'SL-M1-01', 0)")
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & year & "-" & (year + 1) & "', 1, '2030-07-01', '2030-07-21', 1, 3)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M1', N'Môn bổ sung có giảng viên')")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & idMon & ", " & ky & ", 2)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'SL-M1-01', 0)")
         Dim gv = Guid.NewGuid().ToString()
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'SL-GV2', N'Giảng viên bổ sung')")
-        Dim sk = Id("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay, Ca_hoc, ID_cb) VALUES (" & lopTc & ", -1, -1, 5, 1, 3, '2030-07-01', '2030-07-21', 0, N'" & gv & "')")
+        Dim sk = NewId("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay, Ca_hoc, ID_cb) VALUES (" & lopTc & ", -1, -1, 5, 1, 3, '2030-07-01', '2030-07-21', 0, N'" & gv & "')")
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New lorlaVia_QuanLyLopVaLichMonBoSungKienThuc(), answer As New Dialogs()
@@ -140,13 +140,13 @@ Public Class SlipTests
     <Fact>
     Public Sub PhanPhongHocThucHanh_SavingAGroupWithALecturerLeftWithoutARoom_RemovesItsRecord()
         Const namHoc As String = "2079-2080"
-        Dim idKh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
-        Dim idLoai = Id("INSERT INTO dmLoaiPhong (Ten_loai_phong, Thuc_hanh) VALUES (N'Phòng máy SL', 1)")
-        Dim idPhong = Id("INSERT INTO dmPhongHoc (So_phong, Suc_chua, ID_loai_phong) VALUES (N'SL-TH1', 30, " & idLoai & ")")
-        Dim idLop = Id("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, Ra_truong) VALUES (N'SL-LOP1', 900, 0, 0)")
-        Dim idMon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M1', N'Môn thực hành SL')")
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLoai = NewId("INSERT INTO dmLoaiPhong (Ten_loai_phong, Thuc_hanh) VALUES (N'Phòng máy SL', 1)")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua, ID_loai_phong) VALUES (N'SL-TH1', 30, " & idLoai & ")")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, Ra_truong) VALUES (N'SL-LOP1', 900, 0, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M1', N'Môn thực hành SL')")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'SL-GV1', N'SL-GV1', N'Giảng viên thực hành', 1)")
-        Dim idKhMon = Id("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_hanh, So_top, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 15, 1, N'SL-GV1')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_hanh, So_top, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 15, 1, N'SL-GV1')")
         Connect.Execute("INSERT INTO PLAN_PhanPhongThucHanh (ID_kh_mon, Top_thu, ID_phong, ID_cb) VALUES (" & idKhMon & ", 1, " & idPhong & ", N'SL-GV1')")
         Try
             Assert.True(Program.SignIn("admin"))
@@ -180,12 +180,12 @@ Public Class SlipTests
     <Fact>
     Public Sub PhanPhongHocThucHanh_ARoomSavedThenClearedBeforeAReload_LosesItsRecord()
         Const namHoc As String = "2077-2078"
-        Dim idKh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
-        Dim idLoai = Id("INSERT INTO dmLoaiPhong (Ten_loai_phong, Thuc_hanh) VALUES (N'Phòng máy SL2', 1)")
-        Dim idPhong = Id("INSERT INTO dmPhongHoc (So_phong, Suc_chua, ID_loai_phong) VALUES (N'SL-TH2', 30, " & idLoai & ")")
-        Dim idLop = Id("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, Ra_truong) VALUES (N'SL-LOP4', 25, 0, 0)")
-        Dim idMon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M3', N'Môn thực hành SL3')")
-        Dim idKhMon = Id("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_hanh, So_top) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 15, 1)")
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLoai = NewId("INSERT INTO dmLoaiPhong (Ten_loai_phong, Thuc_hanh) VALUES (N'Phòng máy SL2', 1)")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua, ID_loai_phong) VALUES (N'SL-TH2', 30, " & idLoai & ")")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, Ra_truong) VALUES (N'SL-LOP4', 25, 0, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M3', N'Môn thực hành SL3')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Thuc_hanh, So_top) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 15, 1)")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
@@ -223,11 +223,11 @@ Public Class SlipTests
     <Fact>
     Public Sub PhanGiaoVien_DeleteOnTheLecturerCell_TakesThePlansLecturerAway()
         Const namHoc As String = "2078-2079"
-        Dim idKh = Id("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
-        Dim idLop = Id("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'SL-LOP2', 0)")
-        Dim idMon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M2', N'Môn phân giảng SL')")
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Ra_truong) VALUES (N'SL-LOP2', 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-M2', N'Môn phân giảng SL')")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'SL-GV2', N'SL-GV2', N'Giảng viên xoá', 1)")
-        Dim idKhMon = Id("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, N'SL-GV2')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, ID_cb) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 30, N'SL-GV2')")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
@@ -254,9 +254,9 @@ Public Class SlipTests
     ' "Tên phòng" cell clears it, and Lưu stores the class without a room.
     <Fact>
     Public Sub PhanPhongHocLyThuyet_DeleteOnTheRoomCell_ClearsTheClassesRoom()
-        Dim idCoSo = Id("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'Cơ sở SL')")
-        Dim idPhong = Id("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'SL-LT1', 50)")
-        Dim idLop = Id("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, ID_phong, ID_co_so_dt, Ra_truong) VALUES (N'SL-LOP3', 30, 0, " & idPhong & ", " & idCoSo & ", 0)")
+        Dim idCoSo = NewId("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'Cơ sở SL')")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'SL-LT1', 50)")
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, So_sv, Ca_hoc, ID_phong, ID_co_so_dt, Ra_truong) VALUES (N'SL-LOP3', 30, 0, " & idPhong & ", " & idCoSo & ", 0)")
         Try
             Assert.True(Program.SignIn("admin"))
             Dim seen As New List(Of String)
@@ -304,11 +304,11 @@ Public Class SlipTests
     ' afternoon (Ca_hoc 1) gets its unplaced session on the first afternoon period.
     <Fact>
     Public Sub XepTkbTheoDotXep_XepTuDong_PlacesAnAfternoonClassInTheAfternoon()
-        Dim ky = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'2033-2034', 1)")
-        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'CA-M', N'Môn buổi chiều')")
-        Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, ID_co_so_dao_tao) VALUES (" & ky & ", " & mon & ", 3, 0)")
-        Dim lop = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, Ca_hoc, ID_lops) VALUES (" & montc & ", N'CA-L1', 1, 0, 1, N'CA-LOP')")
-        Dim run = Id("INSERT INTO ML_XepTKB_Lan (Ky_dang_ky, TT, Mo_ta) VALUES (" & ky & ", 1, N'Đợt buổi chiều')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (1, N'2033-2034', 1)")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'CA-M', N'Môn buổi chiều')")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, ID_co_so_dao_tao) VALUES (" & ky & ", " & mon & ", 3, 0)")
+        Dim lop = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, Ca_hoc, ID_lops) VALUES (" & montc & ", N'CA-L1', 1, 0, 1, N'CA-LOP')")
+        Dim run = NewId("INSERT INTO ML_XepTKB_Lan (Ky_dang_ky, TT, Mo_ta) VALUES (" & ky & ", 1, N'Đợt buổi chiều')")
         Connect.Execute("INSERT INTO dmGioHoc (Ca, Tiet) VALUES (0, 0), (0, 1), (0, 2), (1, 3), (1, 4), (1, 5)")
         Connect.Execute("INSERT INTO ML_XepTKB_SuKien (ID_xep_tkb, ID_lop_tc, ID_su_kien, ID_phong, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan, isDa_xep_lich, isDa_xep_gv, isDa_xep_phong) VALUES (" & run & ", " & lop & ", 990301, 0, -1, -1, 3, '2033-09-05', '2033-09-11', 1, 1, 0, 0, 0)")
         Try
@@ -333,13 +333,13 @@ Public Class SlipTests
     <Fact>
     Public Sub XepTkbTheoDotXep_XepTuDongApi_SchedulesThePeriodsClassesThroughTheService()
         Dim year As Integer = Date.Today.Year + 4
-        Dim ky = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & year & "-" & (year + 1) & "', 1, '" & year & "-09-01', '" & year & "-12-31')")
-        Dim mon = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-API', N'Môn xếp qua API')")
-        Dim montc = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & ky & ", " & mon & ", 3, N'SL-API')")
-        Dim phong = Id("INSERT INTO dmPhongHoc (So_phong) VALUES (N'SL-P1')")
-        Dim l1 = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, So_tiet_tuan) VALUES (" & montc & ", N'SL-L1', 1, 0, 10)")
-        Dim l2 = Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, So_tiet_tuan) VALUES (" & montc & ", N'SL-L2', 2, 0, 5)")
-        Dim su = Function(lop As Integer, p As String) Id("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, ID_phong, Tu_ngay, Den_ngay) VALUES (" & lop & ", -1, -1, 5, " & p & ", '" & year & "-09-01', '" & year & "-12-31')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'" & year & "-" & (year + 1) & "', 1, '" & year & "-09-01', '" & year & "-12-31')")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'SL-API', N'Môn xếp qua API')")
+        Dim montc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & ky & ", " & mon & ", 3, N'SL-API')")
+        Dim phong = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'SL-P1')")
+        Dim l1 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, So_tiet_tuan) VALUES (" & montc & ", N'SL-L1', 1, 0, 10)")
+        Dim l2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop, So_tiet_tuan) VALUES (" & montc & ", N'SL-L2', 2, 0, 5)")
+        Dim su = Function(lop As Integer, p As String) NewId("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, ID_phong, Tu_ngay, Den_ngay) VALUES (" & lop & ", -1, -1, 5, " & p & ", '" & year & "-09-01', '" & year & "-12-31')")
         Dim sk = {su(l1, phong.ToString()), su(l1, "NULL"), su(l2, phong.ToString())}
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         l.Start()

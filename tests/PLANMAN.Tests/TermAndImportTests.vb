@@ -6,7 +6,7 @@ Imports PLANMAN
 ' written into SQL text by the screens.
 <Collection("Program")>
 Public Class TermAndImportTests
-    Private Shared Function Ins(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -14,7 +14,7 @@ Public Class TermAndImportTests
     <Fact>
     Public Sub GiayBaoGiangDay_TheChosenTermAndYearAreShownByTheNextScreen()
         Dim y = Today.Year - 4
-        Dim idKh = Ins("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & y & "-" & (y + 1) & "')")
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & y & "-" & (y + 1) & "')")
         Dim kept = {"gHocKy", "gNamHoc"}.Select(Function(n) GetType(mdlCommon).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)).ToList()
         Dim old = kept.Select(Function(f) f.GetValue(Nothing)).ToList()
         Try
@@ -96,8 +96,8 @@ Public Class TermAndImportTests
     Public Sub XepThoiKhoaBieuTinChiVALLALIN_ShowAllListsTheClassesOutsideTheFilter()
         Dim ids = TimetableGridTests.MakePlan(2031)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
-        Dim lop2 = Ins("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, 0)")
-        Dim ltc2 = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & tc(2) & ", N'TKB-TC.2', N'" & lop2 & "', 2, 0, 0, 0)")
+        Dim lop2 = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, 0)")
+        Dim ltc2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & tc(2) & ", N'TKB-TC.2', N'" & lop2 & "', 2, 0, 0, 0)")
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm = CreditTimetableReportTests.Open(ids, tc), answer As New TimetableGridTests.Modals()
@@ -195,12 +195,12 @@ Public Class TermAndImportTests
     <Fact>
     Public Sub LopVaLichBoSungKienThuc_ALecturerDroppedOnASessionIsAssignedToIt()
         Dim year As Integer = Date.Today.Year + 3
-        Dim idKh = Ins("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
-        Dim ky = Ins("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & year & "-" & (year + 1) & "', 1, '2030-07-01', '2030-07-21', 1, 3)")
-        Dim idMon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KT-M1', N'Môn kéo thả')")
-        Dim monTc = Ins("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & idMon & ", " & ky & ", 2)")
-        Dim lopTc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'KT-M1-01', 0)")
-        Dim sk = Ins("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 0, 0, 2, 1, 3)")
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & year & "-" & (year + 1) & "', 1, '2030-07-01', '2030-07-21', 1, 3)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KT-M1', N'Môn kéo thả')")
+        Dim monTc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & idMon & ", " & ky & ", 2)")
+        Dim lopTc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & monTc & ", N'KT-M1-01', 0)")
+        Dim sk = NewId("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & lopTc & ", 0, 0, 2, 1, 3)")
         Dim gv = Guid.NewGuid().ToString()
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten) VALUES (N'" & gv & "', N'GV-KT', N'Giảng viên kéo thả')")
         Try

@@ -6,7 +6,7 @@ Imports PLANMAN
 ' menu lists its subjects and their classes; a session placed in the grid is checked against the other sessions.
 <Collection("Program")>
 Public Class TimetableClashTests
-    Private Shared Function Id(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -14,18 +14,18 @@ Public Class TimetableClashTests
     ' a lecture class A with a practice group A1 and a lecture class B; B meets Thứ 3 periods 1-3 in the room, A1 Thứ 5.
     Friend Shared Function MakePeriod() As Dictionary(Of String, Integer)
         Dim k As New Dictionary(Of String, Integer)
-        k("he") = Id("INSERT INTO dmHe (Ten_he) VALUES (N'TC-Hệ')")
-        k("lop") = Id("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Tinh_chat) VALUES (N'TC-Lớp', " & k("he") & ", 2099, 0)")
-        k("ky") = Id("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2099-2100', 1, '2099-09-01', '2099-12-31')")
-        k("mon") = Id("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC-M', N'TC Mạng máy tính')")
-        k("montc") = Id("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & k("ky") & ", " & k("mon") & ", 3, N'TC-M')")
+        k("he") = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'TC-Hệ')")
+        k("lop") = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Tinh_chat) VALUES (N'TC-Lớp', " & k("he") & ", 2099, 0)")
+        k("ky") = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2099-2100', 1, '2099-09-01', '2099-12-31')")
+        k("mon") = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC-M', N'TC Mạng máy tính')")
+        k("montc") = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & k("ky") & ", " & k("mon") & ", 3, N'TC-M')")
         Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & k("montc") & ", " & k("he") & ", 2099, 0, 0, 0)")
-        k("phong") = Id("INSERT INTO dmPhongHoc (So_phong) VALUES (N'TC-P1')")
-        Dim lop = Function(name As String, stt As Integer, th As Integer, lt As Integer) Id("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_min, So_sv_max, So_tiet_tuan) VALUES (" & k("montc") & ", N'" & name & "', " & stt & ", " & th & ", " & lt & ", 0, 10, 40, 3)")
+        k("phong") = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'TC-P1')")
+        Dim lop = Function(name As String, stt As Integer, th As Integer, lt As Integer) NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_sv_min, So_sv_max, So_tiet_tuan) VALUES (" & k("montc") & ", N'" & name & "', " & stt & ", " & th & ", " & lt & ", 0, 10, 40, 3)")
         k("A") = lop("TC-A", 1, 0, 0)
         k("A1") = lop("TC-A1", 1, 1, k("A"))
         k("B") = lop("TC-B", 2, 0, 0)
-        Dim su = Function(l As Integer, thu As Integer, phong As String) Id("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Ca_hoc, ID_phong, Tu_ngay, Den_ngay) VALUES (" & l & ", " & thu & ", 0, 3, 0, " & phong & ", '2099-09-01', '2099-12-31')")
+        Dim su = Function(l As Integer, thu As Integer, phong As String) NewId("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Ca_hoc, ID_phong, Tu_ngay, Den_ngay) VALUES (" & l & ", " & thu & ", 0, 3, 0, " & phong & ", '2099-09-01', '2099-12-31')")
         k("skA") = su(k("A"), -1, "NULL")
         k("skA1") = su(k("A1"), 3, k("phong").ToString)
         k("skB") = su(k("B"), 1, k("phong").ToString)

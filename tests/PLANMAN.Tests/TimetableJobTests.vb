@@ -6,7 +6,7 @@ Imports PLANMAN
 ' editing of the screen of classes and sessions of supplementary subjects (227).
 <Collection("Program")>
 Public Class TimetableJobTests
-    Private Shared Function Ins(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -18,8 +18,8 @@ Public Class TimetableJobTests
     ' act, which gets MakePlan's ids followed by the subject and its plan row.
     Private Shared Sub OnWeek(act As Action(Of frmThoiKhoaBieuMain, Integer()))
         Dim ids = TimetableGridTests.MakePlan()
-        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-J1', N'Môn việc TKB')")
-        Dim km = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-J1', N'Môn việc TKB')")
+        Dim km = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New frmThoiKhoaBieuMain()
@@ -49,7 +49,7 @@ Public Class TimetableJobTests
     Public Sub TaoSuKien_MakesTheWeeksPracticeSessionsOfEachGroupInItsRoom()
         OnWeek(Sub(frm, ids)
                    ' the week plans 7 practice periods of the subject, done in 2 groups; group 2 has its room
-                   Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-TH2')")
+                   Dim ph = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-TH2')")
                    Connect.Execute("UPDATE PLAN_KeHoachMon SET So_top = 2 WHERE ID_kh_mon = " & ids(7))
                    Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_thuc_hanh) VALUES (" & ids(7) & ", " & ids(2) & ", 7, 7)")
                    Connect.Execute("INSERT INTO PLAN_PhanPhongThucHanh (ID_kh_mon, Top_thu, ID_phong) VALUES (" & ids(7) & ", 2, " & ph & ")")
@@ -72,8 +72,8 @@ Public Class TimetableJobTests
         OnWeek(Sub(frm, ids)
                    ' week 2 plans 10 lecture periods of the subject and of a subject the class learns merged with another; week 1
                    ' holds a session of each, the merged one placed on Tuesday, periods 1-5
-                   Dim mon2 = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-J2', N'Môn ghép TKB')")
-                   Dim km2 = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, ID_lop_ghep) VALUES (" & ids(4) & ", " & mon2 & ", 1, N'2091-2092', 1)")
+                   Dim mon2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-J2', N'Môn ghép TKB')")
+                   Dim km2 = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, ID_lop_ghep) VALUES (" & ids(4) & ", " & mon2 & ", 1, N'2091-2092', 1)")
                    Try
                        For Each k In {Tuple.Create(ids(6), ids(7), "-1, -1, 0"), Tuple.Create(mon2, km2, "1, 0, 1")}
                            Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet, So_tiet_ly_thuyet) VALUES (" & k.Item2 & ", " & ids(2) & ", 10, 10)")
@@ -108,8 +108,8 @@ Public Class TimetableJobTests
                    ' the class (of a major, one student) has the subject (3 credits in its program) planned in weeks 1-2 and placed
                    ' on Tuesday, periods 1-3 of week 2, in room 7
                    Const sv As String = "00000000-0000-0000-0000-00000000f201"
-                   Dim cn = Ins("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành việc TKB')")
-                   Dim ct = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (-9092, " & ids(6) & ", 1, 3)")
+                   Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành việc TKB')")
+                   Dim ct = NewId("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (-9092, " & ids(6) & ", 1, 3)")
                    Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
                    Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & ids(4) & ", 0)")
                    Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & ids(7) & ", " & ids(1) & ", 3), (" & ids(7) & ", " & ids(2) & ", 3)")
@@ -142,10 +142,10 @@ Public Class TimetableJobTests
         OnWeek(Sub(frm, ids)
                    ' TKB-L2, of the same level, intake and major, also has a session of the subject; TKB-L1 alone has a student
                    Const sv As String = "00000000-0000-0000-0000-00000000f202"
-                   Dim cn = Ins("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành song song')")
-                   Dim ct = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (-9093, " & ids(6) & ", 1, 3)")
+                   Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành song song')")
+                   Dim ct = NewId("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (-9093, " & ids(6) & ", 1, 3)")
                    Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
-                   Dim lop2 = Ins("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, " & cn & ", 0)")
+                   Dim lop2 = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, ID_chuyen_nganh, Ra_truong) VALUES (N'TKB-L2', " & ids(3) & ", 2091, " & cn & ", 0)")
                    Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & ids(4) & ", 0)")
                    For Each l In {ids(4), lop2}
                        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich) VALUES (" & ids(7) & ", " & l & ", " & ids(6) & ", " & ids(2) & ", 1, 0, 3, 0, 1, 1)")
@@ -242,7 +242,7 @@ Public Class TimetableJobTests
     Public Sub XepGiaoVien_GivesTheSessionTheDepartmentsLecturerDroppedOnIt_WhichTheSaveKeeps()
         OnWeek(Sub(frm, ids)
                    Const gv As String = "00000000-0000-0000-0000-00000000f202"
-                   Dim bm = Ins("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn việc TKB')")
+                   Dim bm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn việc TKB')")
                    Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE ID_mon = " & ids(6))
                    Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, ID_bm, Active) VALUES (N'" & gv & "', N'GV-XG', N'Giảng viên xếp', " & bm & ", 1)")
                    ' a session of the subject placed on Thursday has its lecturer already
@@ -293,13 +293,13 @@ Public Class TimetableJobTests
     Public Sub LopVaLichBoSungKienThuc_GivesTheSessionTheLecturerAndRoomDroppedOnIt()
         Dim year As Integer = Date.Today.Year + 4
         Dim namHoc As String = year & "-" & (year + 1)
-        Dim kh = Ins("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
-        Dim ky = Ins("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & namHoc & "', 1, '2031-07-01', '2031-07-14', 1, 2)")
-        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'BS-J1', N'Môn bổ sung việc')")
-        Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & mon & ", " & ky & ", 2)")
-        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & mtc & ", N'BS-J1-01', 0)")
-        Dim cs = Ins("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'Cơ sở việc')")
-        Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong, ID_co_so) VALUES (N'P-BS1', " & cs & ")")
+        Dim kh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan) VALUES (0, N'" & namHoc & "', 1, '2031-07-01', '2031-07-14', 1, 2)")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'BS-J1', N'Môn bổ sung việc')")
+        Dim mtc = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & mon & ", " & ky & ", 2)")
+        Dim ltc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & mtc & ", N'BS-J1-01', 0)")
+        Dim cs = NewId("INSERT INTO dmCoSoDaoTao (Ten_co_so) VALUES (N'Cơ sở việc')")
+        Dim ph = NewId("INSERT INTO dmPhongHoc (So_phong, ID_co_so) VALUES (N'P-BS1', " & cs & ")")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'990202', N'GV-BS', N'Giảng viên bổ sung', 1)")
         Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay, Ca_hoc) VALUES (" & ltc & ", -1, -1, 5, 1, 2, '2031-07-01', '2031-07-14', 0)")
         Try
@@ -354,7 +354,7 @@ Public Class TimetableJobTests
     Public Sub SuKienDoubleClick_GivesTheSessionTheLecturerRoomAndShiftChosen_WhichTheSaveKeeps()
         OnWeek(Sub(frm, ids)
                    ' two sessions of the subject with their lecturers (A, B); the first gets lecturer B, a room and the afternoon
-                   Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-MAN')")
+                   Dim ph = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-MAN')")
                    Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'GV-A', N'GV-A', N'Giảng viên A', 1), (N'GV-B', N'GV-B', N'Giảng viên B', 1)")
                    Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich, ID_cb) VALUES (" & ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & ids(2) & ", -1, -1, 2, 0, 1, 0, N'GV-A'), (" &
                                    ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & ids(2) & ", -1, -1, 2, 0, 2, 0, N'GV-B')")
@@ -385,7 +385,7 @@ Public Class TimetableJobTests
     <Fact>
     Public Sub InTheoThu_PrintsTheWeekByClassLecturerAndRoom_AndTheSelectedClassesWeek()
         OnWeek(Sub(frm, ids)
-                   Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-THU')")
+                   Dim ph = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-THU')")
                    Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'GV-THU', N'GV-THU', N'Giảng viên thứ', 1)")
                    Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich, ID_cb, ID_phong) VALUES (" & ids(7) & ", " & ids(4) & ", " & ids(6) & ", " & ids(2) & ", 1, 0, 2, 0, 1, 1, N'GV-THU', " & ph & ")")
                    Try
@@ -423,9 +423,9 @@ Public Class TimetableJobTests
     Public Sub LocTheoHe_ShowsOnlyTheClassesOfTheLevelChosen()
         OnWeek(Sub(frm, ids)
                    ' a class of another level also has a session of the subject this week
-                   Dim he2 = Ins("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'TKB2', N'Hệ khác TKB')")
-                   Dim lop2 = Ins("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & he2 & ", 2091, 0)")
-                   Dim km2 = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & lop2 & ", " & ids(6) & ", 1, N'2091-2092')")
+                   Dim he2 = NewId("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'TKB2', N'Hệ khác TKB')")
+                   Dim lop2 = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'TKB-L2', " & he2 & ", 2091, 0)")
+                   Dim km2 = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & lop2 & ", " & ids(6) & ", 1, N'2091-2092')")
                    For Each k In {Tuple.Create(ids(7), ids(4)), Tuple.Create(km2, lop2)}
                        Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich) VALUES (" & k.Item1 & ", " & k.Item2 & ", " & ids(6) & ", " & ids(2) & ", 1, 0, 2, 0, 1, 1)")
                    Next
@@ -476,8 +476,8 @@ Public Class TimetableJobTests
     <Fact>
     Public Sub LichLop_AddsACopyOfThePressedEventOnly()
         Dim ids = TimetableGridTests.MakePlan()
-        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-J1', N'Môn việc TKB')")
-        Dim km = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-J1', N'Môn việc TKB')")
+        Dim km = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
         Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, Ca_hoc, Top_thu, Da_xep_lich) VALUES (" & km & ", " & ids(4) & ", " & mon & ", " & ids(2) & ", -1, -1, 2, 0, 1, 0)")
         Try
             Dim schedule As New ESS.Bussines.Xep_ThoiKhoaBieu_BLL(ids(2), 1, "2091-2092")

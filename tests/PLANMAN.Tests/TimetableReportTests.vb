@@ -6,7 +6,7 @@ Imports PLANMAN
 ' week jobs of the screen they print from.
 <Collection("Program")>
 Public Class TimetableReportTests
-    Private Shared Function Ins(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -20,10 +20,10 @@ Public Class TimetableReportTests
     Private Shared Sub OnWeekWithSession(act As Action(Of frmThoiKhoaBieuMain), Optional placed As Boolean = True)
         Dim ids = TimetableGridTests.MakePlan()
         Const gv As String = "00000000-0000-0000-0000-00000000c201"
-        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-R1', N'Môn in TKB')")
-        Dim km = Ins("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
-        Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-IN1')")
-        Dim ct = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, So_hoc_trinh) VALUES (-9091, " & mon & ", 1, 30, 2)")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-R1', N'Môn in TKB')")
+        Dim km = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc) VALUES (" & ids(4) & ", " & mon & ", 1, N'2091-2092')")
+        Dim ph = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-IN1')")
+        Dim ct = NewId("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, Ly_thuyet, So_hoc_trinh) VALUES (-9091, " & mon & ", 1, 30, 2)")
         Connect.Execute("UPDATE STU_Lop SET Nien_khoa = N'2091-2095', ID_dt = -9091 WHERE ID_lop = " & ids(4))
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'GV-IN', N'Giảng viên in', 1)")
         Connect.Execute("INSERT INTO PLAN_Sukiens (ID_kh_mon, ID_lop, ID_mon, ID_kh_tuan, Thu, Tiet, So_tiet, ID_cb, ID_phong, Top_thu, Ca_hoc, Da_xep_lich) VALUES (" & km & ", " & ids(4) & ", " & mon & ", " & ids(2) & ", " & If(placed, "1, 0", "-1, -1") & ", 2, N'" & gv & "', " & ph & ", 1, 0, " & If(placed, 1, 0) & ")")
@@ -128,7 +128,7 @@ Public Class TimetableReportTests
     Public Sub ThoiKhoaBieuMain_PrintsTheTermsExams_AllByDepartmentAndOfOneDepartment()
         OnWeekWithSession(
             Sub(frm)
-                Dim bm = Ins("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn thi')")
+                Dim bm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn thi')")
                 Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE Ky_hieu = N'TKB-R1'")
                 Connect.Execute("INSERT INTO PLAN_KeHoachMonChiTiet_Thi (ID_kh_mon, ID_lop, Ngay_thi, Lan_thi) SELECT ID_kh_mon, ID_lop, '2091-12-20', 1 FROM PLAN_KeHoachMon WHERE Nam_hoc = N'2091-2092' AND ID_lop IN (SELECT ID_lop FROM STU_Lop WHERE Ten_lop = N'TKB-L1')")
                 Try
@@ -379,10 +379,10 @@ Public Class TimetableReportTests
     Public Sub ThoiKhoaBieuTheoDot_PrintsTheFacultysOrTheSchoolsClassesWithoutTheirKeyColumns()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
-        Dim khoa = Ins("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa In')")
-        Dim bm = Ins("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn In', " & khoa & ")")
+        Dim khoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa In')")
+        Dim bm = NewId("INSERT INTO dmBoMon (Bo_mon, ID_khoa) VALUES (N'Bộ môn In', " & khoa & ")")
         Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & bm & " WHERE ID_mon = " & tc(1))
-        Dim tieuDe = Ins("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_Ten_truong) VALUES (N'TRƯỜNG IN')")
+        Dim tieuDe = NewId("INSERT INTO SYS_BaoCaoTieuDe (Tieu_de_Ten_truong) VALUES (N'TRƯỜNG IN')")
         Try
             Using frm = OpenPeriod(tc(0)), answer As New TimetableGridTests.Modals()
                 ' the faculty's timetable, then the whole school's (no faculty chosen), which adds the managing faculty
@@ -447,9 +447,9 @@ Public Class TimetableReportTests
     Public Sub ThoiKhoaBieuTheoDot_FindsTheClassesOfASubjectByTheStartOfItsCode()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
-        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'ZZ-TIM', N'Môn tìm')")
-        Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon) VALUES (" & tc(0) & ", " & mon & ")")
-        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & mtc & ", N'ZZ-TIM.1', 0)")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'ZZ-TIM', N'Môn tìm')")
+        Dim mtc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon) VALUES (" & tc(0) & ", " & mon & ")")
+        Dim ltc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop) VALUES (" & mtc & ", N'ZZ-TIM.1', 0)")
         Try
             Using frm = OpenPeriod(tc(0))
                 Dim classes = Function() Enumerable.Range(frm.fg.Rows.Fixed, frm.fg.Rows.Count - frm.fg.Rows.Fixed).Select(Function(i) CStr(frm.fg(i, "Ten_lop_tc"))).ToArray()
@@ -471,8 +471,8 @@ Public Class TimetableReportTests
     Public Sub ThoiKhoaBieuTheoDot_NamesTheClassesGroupByTheCohortAndMajorOfItsPrograms()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
-        Dim cn = Ins("INSERT INTO dmChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (N'CN-NH', N'Chuyên ngành nhóm')")
-        Dim dt = Ins("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_chuyen_nganh, Khoa_hoc) VALUES (" & cn & ", 2030)")
+        Dim cn = NewId("INSERT INTO dmChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (N'CN-NH', N'Chuyên ngành nhóm')")
+        Dim dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_chuyen_nganh, Khoa_hoc) VALUES (" & cn & ", 2030)")
         Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_dts = N'" & dt & "' WHERE ID_lop_tc = " & tc(3))
         Try
             Using frm = OpenPeriod(tc(0))
@@ -492,8 +492,8 @@ Public Class TimetableReportTests
     Public Sub XepLichTheoPhong_CountsARoomFree_WhoseSessionStartsAfterThePeriodsTyped()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
-        Dim nha = Ins("INSERT INTO dmToaNha (Ten_nha) VALUES (N'Nhà IN')")
-        Dim tang = Ins("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng IN')")
+        Dim nha = NewId("INSERT INTO dmToaNha (Ten_nha) VALUES (N'Nhà IN')")
+        Dim tang = NewId("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng IN')")
         Connect.Execute("UPDATE dmPhongHoc SET ID_nha = " & nha & ", ID_tang = " & tang & " WHERE ID_phong = " & tc(4))
         Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Tiet = 8 WHERE ID_lop_tc = " & tc(3))
         Dim texts As List(Of String) = Nothing
@@ -525,9 +525,9 @@ Public Class TimetableReportTests
     Public Sub XepLichTheoPhong_PrintsTheFreeRoomsOfEachFloorInTheDatesAndPeriodsTyped()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
-        Dim nha = Ins("INSERT INTO dmToaNha (Ten_nha) VALUES (N'Nhà IN')")
-        Dim tang = Ins("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng IN')")
-        Dim free = Ins("INSERT INTO dmPhongHoc (So_phong, ID_nha, ID_tang) VALUES (N'P-IN2', " & nha & ", " & tang & ")")
+        Dim nha = NewId("INSERT INTO dmToaNha (Ten_nha) VALUES (N'Nhà IN')")
+        Dim tang = NewId("INSERT INTO dmTang (Ten_tang) VALUES (N'Tầng IN')")
+        Dim free = NewId("INSERT INTO dmPhongHoc (So_phong, ID_nha, ID_tang) VALUES (N'P-IN2', " & nha & ", " & tang & ")")
         Connect.Execute("UPDATE dmPhongHoc SET ID_nha = " & nha & ", ID_tang = " & tang & " WHERE ID_phong = " & tc(4))
         Dim texts As List(Of String) = Nothing
         Try

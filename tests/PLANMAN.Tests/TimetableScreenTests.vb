@@ -5,7 +5,7 @@ Imports PLANMAN
 ' Timetable screens of the credit system: the term's credit classes and their sessions as the screens list them.
 <Collection("Program")>
 Public Class TimetableScreenTests
-    Private Shared Function Ins(sql As String) As Integer
+    Private Shared Function NewId(sql As String) As Integer
         Return CInt(Connect.ExecuteScalar(sql & " SELECT @@IDENTITY"))
     End Function
 
@@ -13,11 +13,11 @@ Public Class TimetableScreenTests
     ' periods 1-3, in a room; returns period, subject, subject of the period, credit class, room.
     Friend Shared Function MakeCreditClass(ids As Integer()) As Integer()
         Dim y = ids(5)
-        Dim ky = Ins("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (1, N'" & y & "-" & (y + 1) & "', 1, 1, 2, " & y & ", " & y & ", '" & y & "-09-03', '" & y & "-09-16')")
-        Dim mon = Ins("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-TC', N'Môn tín chỉ TKB')")
-        Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & ky & ", " & mon & ", N'TKB-TC')")
-        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc & ", N'TKB-TC.1', N'" & ids(4) & "', 1, 0, 0, 0)")
-        Dim ph = Ins("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-TKB')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (1, N'" & y & "-" & (y + 1) & "', 1, 1, 2, " & y & ", " & y & ", '" & y & "-09-03', '" & y & "-09-16')")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-TC', N'Môn tín chỉ TKB')")
+        Dim mtc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & ky & ", " & mon & ", N'TKB-TC')")
+        Dim ltc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc & ", N'TKB-TC.1', N'" & ids(4) & "', 1, 0, 0, 0)")
+        Dim ph = NewId("INSERT INTO dmPhongHoc (So_phong) VALUES (N'P-TKB')")
         Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & ltc & ", 1, 0, 3, 1, 2, " & y & ", " & y & ", " & ph & ", '" & y & "-09-04', '" & y & "-09-11')")
         Return {ky, mon, mtc, ltc, ph}
     End Function
@@ -67,7 +67,7 @@ Public Class TimetableScreenTests
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = MakeCreditClass(ids)
         Const sv As String = "00000000-0000-0000-0000-00000000b001"
-        Dim cn = Ins("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành TKB')")
+        Dim cn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh) VALUES (N'Chuyên ngành TKB')")
         Connect.Execute("UPDATE STU_Lop SET ID_chuyen_nganh = " & cn & " WHERE ID_lop = " & ids(4))
         Connect.Execute("INSERT INTO STU_HoSoSinhVien (ID_sv, Ma_sv, Ho_ten) VALUES (N'" & sv & "', N'SV-TKB', N'Sinh viên TKB')")
         Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'" & sv & "', " & ids(4) & ", 0)")
@@ -122,7 +122,7 @@ Public Class TimetableScreenTests
     Public Sub XepThoiKhoaBieuDonGian_ListsNoClassOfThePreviousPeriod_WhenAnotherPeriodIsChosen()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = MakeCreditClass(ids)
-        Dim ky2 = Ins("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (1, N'2030-2031', 2, 1, 2, 2030, 2030, '2030-09-03', '2030-09-16')")
+        Dim ky2 = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Tu_ngay, Den_ngay) VALUES (1, N'2030-2031', 2, 1, 2, 2030, 2030, '2030-09-03', '2030-09-16')")
         Try
             Assert.True(Program.SignIn("admin"))
             Using frm As New frmXepThoiKhoaBieu_DonGian(), answer As New TimetableGridTests.Modals()
@@ -182,7 +182,7 @@ Public Class TimetableScreenTests
         Dim tc = MakeCreditClass(ids)
         Const gv As String = "00000000-0000-0000-0000-00000000b0c1"
         Dim sk = CInt(Connect.ExecuteScalar("SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3)))
-        Dim bai = Ins("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai (ID_lop_tc, Ten_bai) VALUES (" & tc(3) & ", N'Bài mở đầu')")
+        Dim bai = NewId("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet_KhauBai (ID_lop_tc, Ten_bai) VALUES (" & tc(3) & ", N'Bài mở đầu')")
         Connect.Execute("INSERT INTO PLAN_GiaoVien (ID_cb, Ma_cb, Ho_ten, Active) VALUES (N'" & gv & "', N'GV-TKB', N'Giảng viên TKB', 1)")
         For w As Integer = 1 To 2
             Connect.Execute("INSERT INTO PLAN_SuKienTinChi_TC_KhauBai (ID_su_kien, Tuan_thu, ID_cb, ID_khau_bai, So_tiet_lt, So_tiet_th, ID_phong_lich_giang) VALUES (" & sk & ", " & w & ", N'" & gv & "', " & bai & ", 3, 0, 0)")
@@ -247,7 +247,7 @@ Public Class TimetableScreenTests
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = MakeCreditClass(ids)
         Dim sk = CInt(Connect.ExecuteScalar("SELECT ID FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3)))
-        Dim sk2 = Ins("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & tc(3) & ", 2, 5, 3, 1, 2)")
+        Dim sk2 = NewId("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & tc(3) & ", 2, 5, 3, 1, 2)")
         Connect.Execute("INSERT INTO Plan_ThamSoHocHoiChiTiet (ID, ID_tham_so_hoc_hoi, ID_lop_tc, Ten_lop_tc, ID_mon, Buoi_hoc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, ID_phong) VALUES (" &
                         sk & ", 990301, " & tc(3) & ", N'TKB-TC.1', " & tc(1) & ", 1, -1, 0, 3, 1, 2, NULL), (" & sk2 & ", 990301, " & tc(3) & ", N'TKB-TC.1', " & tc(1) & ", 2, 3, 0, 3, 1, 2, " & tc(4) & ")")
         Try
@@ -287,8 +287,8 @@ Public Class TimetableScreenTests
     ' A second class of tc's period in tc's room on day thu, periods 1-3, weeks w1-w2 (dates d1-d2); returns its subject of
     ' the period and class.
     Private Shared Function AddClassInTheRoom(ids As Integer(), tc As Integer(), thu As Integer, w1 As Integer, w2 As Integer, d1 As String, d2 As String) As Integer()
-        Dim mtc = Ins("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & tc(0) & ", " & tc(1) & ", N'TKB-TC2')")
-        Dim ltc = Ins("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc & ", N'TKB-TC.2', N'" & ids(4) & "', 2, 0, 0, 0)")
+        Dim mtc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & tc(0) & ", " & tc(1) & ", N'TKB-TC2')")
+        Dim ltc = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc & ", N'TKB-TC.2', N'" & ids(4) & "', 2, 0, 0, 0)")
         Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, Tu_nam, Den_nam, ID_phong, Tu_ngay, Den_ngay) VALUES (" & ltc & ", " & thu & ", 0, 3, " & w1 & ", " & w2 & ", 2030, 2030, " & tc(4) & ", '" & d1 & "', '" & d2 & "')")
         Return {mtc, ltc}
     End Function
