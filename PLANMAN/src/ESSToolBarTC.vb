@@ -16,7 +16,7 @@ Public Class ESSToolBarTC
     Public WithEvents cmbHoc_ky As New ToolStripComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Size = New Size(60, 25)}
     Public WithEvents cmbKy_dang_ky As New ToolStripComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Size = New Size(280, 25)}
     Private mdtKy As DataTable
-    Private loader As Boolean = False
+    Private loaded As Boolean = False
 
     Public Sub New()
         ToolStrip.Items.AddRange(New ToolStripItem() {New ToolStripLabel("Hệ"), cmbID_he, New ToolStripLabel("Năm học"), cmbNam_hoc,
@@ -56,7 +56,7 @@ Public Class ESSToolBarTC
             For Each nam As String In mdtKy.AsEnumerable().Select(Function(r) r("Nam_hoc").ToString()).Distinct()
                 cmbNam_hoc.Items.Add(nam)
             Next
-            loader = True
+            loaded = True
             If cmbNam_hoc.Items.Count > 0 Then cmbNam_hoc.SelectedIndex = 0
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
@@ -64,7 +64,7 @@ Public Class ESSToolBarTC
     End Sub
 
     Private Sub cmbNam_hoc_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbNam_hoc.SelectedIndexChanged
-        If Not loader Then Exit Sub
+        If Not loaded Then Exit Sub
         cmbHoc_ky.Items.Clear()
         For Each ky As String In mdtKy.AsEnumerable().Where(Function(r) r("Nam_hoc").ToString() = Nam_hoc).Select(Function(r) r("Hoc_ky").ToString()).Distinct()
             cmbHoc_ky.Items.Add(ky)
@@ -73,7 +73,7 @@ Public Class ESSToolBarTC
     End Sub
 
     Private Sub cmbHoc_ky_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbHoc_ky.SelectedIndexChanged
-        If Not loader Then Exit Sub
+        If Not loaded Then Exit Sub
         Dim dv As New DataView(mdtKy, "Nam_hoc = '" & Nam_hoc.Replace("'", "''") & "' AND Hoc_ky = " & Hoc_ky, "Dot", DataViewRowState.CurrentRows)
         cmbKy_dang_ky.ComboBox.DataSource = dv.ToTable()
         cmbKy_dang_ky.ComboBox.DisplayMember = "Ten_dot"
@@ -82,7 +82,7 @@ Public Class ESSToolBarTC
     End Sub
 
     Private Sub cmbKy_dang_ky_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbKy_dang_ky.SelectedIndexChanged, cmbID_he.SelectedIndexChanged
-        If Not loader Then Exit Sub
+        If Not loaded Then Exit Sub
         RaiseEvent ToolBarSelected_()
     End Sub
 End Class
