@@ -468,7 +468,7 @@ Namespace ESS.Bussines
                 End If
                 r("Giao_vien") = String.Join(vbCrLf, sks.Where(Function(s) gvs.ContainsKey(s.ID_cb)).Select(Function(s) gvs(s.ID_cb)).Distinct)
                 r("Phong_hoc") = String.Join(vbCrLf, placed.Where(Function(s) rooms.ContainsKey(s.ID_phong)).Select(Function(s) rooms(s.ID_phong)).Distinct)
-                r("Thoi_gian") = String.Join(vbCrLf, placed.Select(Function(s) If(s.Thu = 6, "Chủ nhật", "Thứ " & (s.Thu + 2)) & "(T" & (s.Tiet + 1) & "-" & (s.Tiet + s.So_tiet) & ")"))
+                r("Thoi_gian") = String.Join(vbCrLf, placed.Select(Function(s) If(s.Thu = eTHU.CHU_NHAT, "Chủ nhật", "Thứ " & (s.Thu + 2)) & "(T" & (s.Tiet + 1) & "-" & (s.Tiet + s.So_tiet) & ")"))
                 If sks.Any(Function(s) s.ID_phong > 0) Then r("ID_phong") = sks.First(Function(s) s.ID_phong > 0).ID_phong
                 If sks.Any(Function(s) s.ID_cb <> "") Then r("ID_cb") = sks.First(Function(s) s.ID_cb <> "").ID_cb
                 For Each w In weeks
@@ -497,7 +497,7 @@ Namespace ESS.Bussines
             Next
             For d As Integer = 0 To 6
                 For p As Integer = 0 To 9
-                    dt.Columns.Add(New DataColumn((d + 2) & "_" & (p \ 5 + 1) & "_" & (p + 1), GetType(String)) With {.Caption = If(d = 6, "CN", "Thứ " & (d + 2)) & "_" & If(p < 5, "Sáng", "Chiều") & "_" & (p + 1) & ";22"})
+                    dt.Columns.Add(New DataColumn((d + 2) & "_" & (p \ 5 + 1) & "_" & (p + 1), GetType(String)) With {.Caption = If(d = eTHU.CHU_NHAT, "CN", "Thứ " & (d + 2)) & "_" & If(p < 5, "Sáng", "Chiều") & "_" & (p + 1) & ";22"})
                 Next
             Next
             For Each g In Sessions(MonFilter(filter)).Rows.Cast(Of DataRow).GroupBy(Function(e) N(e("ID_lop_tc")))
@@ -509,7 +509,7 @@ Namespace ESS.Bussines
                 Dim placed = g.Where(Function(e) N(e("Thu"), -1) >= 0 AndAlso N(e("Tiet"), -1) >= 0).ToList
                 r("Giao_vien") = String.Join(", ", g.Select(Function(e) Str(e("Ho_ten"))).Where(Function(e) e <> "").Distinct)
                 r("Phong_hoc") = String.Join(", ", placed.Select(Function(e) Str(e("So_phong"))).Where(Function(e) e <> "").Distinct)
-                r("Thoi_gian") = String.Join(", ", placed.Select(Function(e) If(N(e("Thu")) = 6, "CN", "Thứ " & (N(e("Thu")) + 2)) & "(T" & (N(e("Tiet")) + 1) & "-" & (N(e("Tiet")) + N(e("So_tiet"))) & ")"))
+                r("Thoi_gian") = String.Join(", ", placed.Select(Function(e) If(N(e("Thu")) = eTHU.CHU_NHAT, "CN", "Thứ " & (N(e("Thu")) + 2)) & "(T" & (N(e("Tiet")) + 1) & "-" & (N(e("Tiet")) + N(e("So_tiet"))) & ")"))
                 For Each e In placed
                     For p As Integer = N(e("Tiet")) To Math.Min(N(e("Tiet")) + Math.Max(N(e("So_tiet")), 1) - 1, 9)
                         Dim col As String = (N(e("Thu")) + 2) & "_" & (p \ 5 + 1) & "_" & (p + 1)

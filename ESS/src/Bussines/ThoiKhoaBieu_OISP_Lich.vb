@@ -40,7 +40,7 @@ Namespace ESS.Bussines
                 dt.Rows.Add(p + 1) : dt.Rows(p)(ownerCol) = owner
             Next
             For Each s As Su_kienModel In items
-                If s.Thu < 0 OrElse s.Thu > 6 Then Continue For
+                If s.Thu < eTHU.THU_HAI OrElse s.Thu > eTHU.CHU_NHAT Then Continue For
                 For p As Integer = s.Tiet To Math.Min(s.Tiet + Math.Max(s.So_tiet, 1) - 1, n - 1)
                     Dim cell As String = Str(dt.Rows(p)("T." & s.Thu))
                     dt.Rows(p)("T." & s.Thu) = If(cell = "", "", cell & vbCrLf) & s.Ten_mon & " - " & s.Ten_lop_tc & " (T" & s.Tu_tuan & "-" & s.Den_tuan & ")"
@@ -134,7 +134,7 @@ Namespace ESS.Bussines
                 If Not scope.Contains(id) Then r.Delete() : Continue For
                 Dim sks = listSuKien.Where(Function(x) x.ID_lop_tc = id AndAlso x.Tu_ngay > Date.MinValue).ToList
                 If sks.Count > 0 Then r("Tu_ngay") = sks.Min(Function(x) x.Tu_ngay) : r("Den_ngay") = sks.Max(Function(x) x.Den_ngay)
-                For Each g In listSuKien.Where(Function(x) x.ID_lop_tc = id AndAlso x.isXep AndAlso x.Thu <= 6).OrderBy(Function(x) x.Tiet).GroupBy(Function(x) x.Thu)
+                For Each g In listSuKien.Where(Function(x) x.ID_lop_tc = id AndAlso x.isXep AndAlso x.Thu <= eTHU.CHU_NHAT).OrderBy(Function(x) x.Tiet).GroupBy(Function(x) x.Thu)
                     r("Thu_" & g.Key) = String.Join(";", g.Select(Function(x) (x.Tiet + 1) & "-" & (x.Tiet + x.So_tiet) & If(x.So_phong = "", "", "," & x.So_phong)))
                 Next
             Next
@@ -159,7 +159,7 @@ Namespace ESS.Bussines
                     l.Ky_hieu, l.Ten_mon, l.Ten_lop_tc, String.Join(", ", sks.Select(Function(s) s.Ho_ten).Where(Function(h) h <> "").Distinct),
                     String.Join(", ", l.ID_lops.Where(Function(i) lop.ContainsKey(i)).Select(Function(i) lop(i))))
                 r("isMonChung") = sks.Any(Function(s) s.isMonChung)
-                For Each sk In sks.Where(Function(s) s.isXep AndAlso s.Thu <= 6).OrderBy(Function(s) s.Tiet)
+                For Each sk In sks.Where(Function(s) s.isXep AndAlso s.Thu <= eTHU.CHU_NHAT).OrderBy(Function(s) s.Tiet)
                     Dim text As String = sk.Ten_lop_tc & vbCrLf & "Tiết: " & (sk.Tiet + 1) & "-" & (sk.So_tiet + sk.Tiet) & "(Tuần:" & sk.Tu_tuan_trong_dot & "-" & sk.Den_tuan_trong_dot & ")" & vbCrLf & "P: " & sk.So_phong
                     r("Thu_" & sk.Thu) = If(IsDBNull(r("Thu_" & sk.Thu)), text, r("Thu_" & sk.Thu).ToString & vbCrLf & "-----------" & vbCrLf & text)
                 Next
@@ -283,7 +283,7 @@ Namespace ESS.Bussines
                     dt.Columns.Add("T." & d & "." & p, GetType(String))
                 Next
             Next
-            For Each g In listSuKien.Where(Function(s) s.isXep AndAlso s.ID_phong > 0 AndAlso s.Thu >= 0 AndAlso s.Thu <= 6).GroupBy(Function(s) s.ID_phong).OrderBy(Function(x) bllPhongHoc.Tim_Ten_phong(x.Key))
+            For Each g In listSuKien.Where(Function(s) s.isXep AndAlso s.ID_phong > 0 AndAlso s.Thu >= eTHU.THU_HAI AndAlso s.Thu <= eTHU.CHU_NHAT).GroupBy(Function(s) s.ID_phong).OrderBy(Function(x) bllPhongHoc.Tim_Ten_phong(x.Key))
                 Dim r As DataRow = dt.Rows.Add(g.Key, bllPhongHoc.Tim_Ten_phong(g.Key))
                 For Each s As Su_kienModel In g
                     For p As Integer = s.Tiet To Math.Min(s.Tiet + Math.Max(s.So_tiet, 1) - 1, EnumNConst.So_tiet_ngay)

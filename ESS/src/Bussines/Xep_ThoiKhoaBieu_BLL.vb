@@ -571,8 +571,8 @@ Namespace ESS.Bussines
             Dim dt As New DataTable : dt.Columns.Add(key)
             For Each c In {"Sang", "Chieu", "Toi", "Tong"} : dt.Columns.Add(c, GetType(Integer)) : Next
             For Each g In groups.OrderBy(Function(g2) g2.Key)
-                dt.Rows.Add(g.Key, g.Where(Function(s) s.Ca_hoc = 0).Sum(Function(s) s.So_tiet), g.Where(Function(s) s.Ca_hoc = 1).Sum(Function(s) s.So_tiet),
-                            g.Where(Function(s) s.Ca_hoc = 2).Sum(Function(s) s.So_tiet), g.Sum(Function(s) s.So_tiet))
+                dt.Rows.Add(g.Key, g.Where(Function(s) s.Ca_hoc = eCA_HOC.S).Sum(Function(s) s.So_tiet), g.Where(Function(s) s.Ca_hoc = eCA_HOC.C).Sum(Function(s) s.So_tiet),
+                            g.Where(Function(s) s.Ca_hoc = eCA_HOC.T).Sum(Function(s) s.So_tiet), g.Sum(Function(s) s.So_tiet))
             Next
             Return dt
         End Function

@@ -76,8 +76,8 @@ Public Module EnumNConst
                 Case "SO_TIET_CA_NC" : If v > 0 Then So_tiet_ca_NC = v
                 Case "SO_TIET_CA_TC" : If v > 0 Then So_tiet_ca_TC = v
                 Case "SO_TIET_NGAY" : If v > 0 Then So_tiet_ngay = v
-                Case "THU_BAT_DAU" : If v >= 0 AndAlso v <= 6 Then Thu_bat_dau = v
-                Case "THU_KET_THUC" : If v >= 0 AndAlso v <= 6 Then Thu_ket_thuc = v
+                Case "THU_BAT_DAU" : If v >= eTHU.THU_HAI AndAlso v <= eTHU.CHU_NHAT Then Thu_bat_dau = v
+                Case "THU_KET_THUC" : If v >= eTHU.THU_HAI AndAlso v <= eTHU.CHU_NHAT Then Thu_ket_thuc = v
             End Select
         Next
         If Thu_ket_thuc >= Thu_bat_dau Then Ngay_tuan = Thu_ket_thuc - Thu_bat_dau + 1

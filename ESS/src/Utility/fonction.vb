@@ -7,7 +7,7 @@ Public Module fonction
 
     ''' <summary>Name of a day as Su_kienModel.Thu numbers it: 0 gives "Thứ 2", 6 gives "Chủ nhật".</summary>
     Public Function Get_Thu(ByVal thu As Integer) As String
-        If thu = 6 Then Return "Chủ nhật"
+        If thu = eTHU.CHU_NHAT Then Return "Chủ nhật"
         Return "Thứ " & (thu + 2)
     End Function
 
