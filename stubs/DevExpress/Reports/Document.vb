@@ -31,7 +31,7 @@ Namespace DevExpress.XtraPrinting
         Public PageInfo As PageInfo = PageInfo.None
         Public PageInfoFormat As String = ""
         Friend Source As Object
-        Friend Source2 As Object
+        Friend MergeKey As Object
         Public Function Clone() As Brick
             Return CType(MemberwiseClone(), Brick)
         End Function

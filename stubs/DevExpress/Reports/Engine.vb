@@ -219,7 +219,7 @@ Namespace DevExpress.XtraReports.UI
                 Dim key = If(c.ProcessDuplicatesTarget = ProcessDuplicatesTarget.Tag, ExprCompiler.Str(c.Tag), b.Text)
                 Dim last As Tuple(Of List(Of Brick), Brick) = Nothing
                 Dim prev As Brick = If(lastMerged.TryGetValue(c, last) AndAlso last.Item1 Is target, last.Item2, Nothing)
-                If prev IsNot Nothing AndAlso ExprCompiler.Str(prev.Source2) = key AndAlso
+                If prev IsNot Nothing AndAlso ExprCompiler.Str(prev.MergeKey) = key AndAlso
                     Math.Abs(prev.Rect.Bottom - b.Rect.Top) < 0.5 AndAlso Math.Abs(prev.Rect.Left - b.Rect.Left) < 0.5 Then
                     If c.ProcessDuplicatesMode = ProcessDuplicatesMode.Merge Then
                         prev.Rect = RectangleF.FromLTRB(prev.Rect.Left, prev.Rect.Top, prev.Rect.Right, b.Rect.Bottom)
@@ -227,7 +227,7 @@ Namespace DevExpress.XtraReports.UI
                     End If
                     b.Text = ""
                 End If
-                b.Source2 = key
+                b.MergeKey = key
                 lastMerged(c) = Tuple.Create(target, b)
             End If
             target.Add(b)
