@@ -128,7 +128,7 @@ Namespace ESS.Bussines
                 Return
             End If
             Dim perShift As Integer = If(EnumNConst.So_tiet_ca_NC > 0, EnumNConst.So_tiet_ca_NC, 5)
-            Ca_hoc = Math.Min(Tiet \ perShift, 2)
+            Ca_hoc = Math.Min(Tiet \ perShift, eCA_HOC.T)
             Thu_trong_tuan = Thu
             Dim first As Date = Tu_ngay.Date
             While WeekdayIndex(first) <> Thu AndAlso first < Tu_ngay.Date.AddDays(7)

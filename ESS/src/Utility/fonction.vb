@@ -15,8 +15,8 @@ Public Module fonction
     Public Function Get_Ca(ByVal tiet As Integer) As String
         Dim perShift As Integer = If(EnumNConst.So_tiet_ca_NC > 0, EnumNConst.So_tiet_ca_NC, 5)
         Select Case tiet \ perShift
-            Case 0 : Return "Sáng"
-            Case 1 : Return "Chiều"
+            Case eCA_HOC.S : Return "Sáng"
+            Case eCA_HOC.C : Return "Chiều"
             Case Else : Return "Tối"
         End Select
     End Function
@@ -25,8 +25,8 @@ Public Module fonction
     Public Function Get_Ca_TheoTinChi(ByVal tiet As Integer) As String
         Dim perShift As Integer = If(EnumNConst.So_tiet_ca_TC > 0, EnumNConst.So_tiet_ca_TC, 5)
         Select Case tiet \ perShift
-            Case 0 : Return "Sáng"
-            Case 1 : Return "Chiều"
+            Case eCA_HOC.S : Return "Sáng"
+            Case eCA_HOC.C : Return "Chiều"
             Case Else : Return "Tối"
         End Select
     End Function
