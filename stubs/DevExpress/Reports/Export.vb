@@ -103,11 +103,11 @@ Namespace DevExpress.XtraReports.UI
             Try
                 Dim raw(data.Stride * bmp.Height - 1) As Byte
                 Runtime.InteropServices.Marshal.Copy(data.Scan0, raw, 0, raw.Length)
-                Dim w3 = bmp.Width * 3
-                Dim res(w3 * bmp.Height - 1) As Byte
+                Dim rowBytes = bmp.Width * 3
+                Dim res(rowBytes * bmp.Height - 1) As Byte
                 For yy = 0 To bmp.Height - 1
-                    Dim src = yy * data.Stride, dst = yy * w3
-                    For xx = 0 To w3 - 3 Step 3
+                    Dim src = yy * data.Stride, dst = yy * rowBytes
+                    For xx = 0 To rowBytes - 3 Step 3
                         ' Bitmap rows are blue, green, red; PDF wants red, green, blue.
                         res(dst + xx) = raw(src + xx + 2)
                         res(dst + xx + 1) = raw(src + xx + 1)
