@@ -465,11 +465,11 @@ Namespace ESS.Bussines
         End Sub
 
         Public Sub ThemLichNgoaiKhoaLop(ID_kh_tuan As Integer, sk As Sukien_lop)
-            ThemKhac("PLAN_SuKienKhacLopTinChi_TC", "ID_lop", sk.ID_lop, ID_kh_tuan, CInt(sk.Thu), sk.Tiet, sk.So_tiet, sk.Mo_ta)
+            ThemKhac("PLAN_SuKienKhacLopTinChi_TC", "ID_lop", sk.ID_lop, ID_kh_tuan, sk.Thu, sk.Tiet, sk.So_tiet, sk.Mo_ta)
         End Sub
 
         Public Sub XoaLichNgoaiKhoaLop(ID_kh_tuan As Integer, sk As Sukien_lop)
-            XoaKhac("PLAN_SuKienKhacLopTinChi_TC", "ID_lop", sk.ID_lop, ID_kh_tuan, CInt(sk.Thu), sk.Tiet)
+            XoaKhac("PLAN_SuKienKhacLopTinChi_TC", "ID_lop", sk.ID_lop, ID_kh_tuan, sk.Thu, sk.Tiet)
         End Sub
 
         Public Sub ThemLichNgoaiKhoaGiaoVien(ID_kh_tuan As Integer, sk As Sukien_gv)
@@ -490,11 +490,11 @@ Namespace ESS.Bussines
 
         ' The whole school's other events.
         Public Sub ThemLichNgoaiKhoaTruong(ID_kh_tuan As Integer, sk As Sukien_lop)
-            ThemKhac("PLAN_SuKienKhacTinChi_TC", "", Nothing, ID_kh_tuan, CInt(sk.Thu), sk.Tiet, sk.So_tiet, sk.Mo_ta)
+            ThemKhac("PLAN_SuKienKhacTinChi_TC", "", Nothing, ID_kh_tuan, sk.Thu, sk.Tiet, sk.So_tiet, sk.Mo_ta)
         End Sub
 
         Public Sub XoaLichNgoaiKhoaTruong(ID_kh_tuan As Integer, sk As Sukien_lop)
-            XoaKhac("PLAN_SuKienKhacTinChi_TC", "", Nothing, ID_kh_tuan, CInt(sk.Thu), sk.Tiet)
+            XoaKhac("PLAN_SuKienKhacTinChi_TC", "", Nothing, ID_kh_tuan, sk.Thu, sk.Tiet)
         End Sub
 
         ' ---- reports: one row per class / lecturer / room, one column "thu.tiet" per day and period ----

@@ -209,12 +209,12 @@ Namespace ESS.Bussines
         ' sk.ID_kh_tuan carries the plan (ID_kh_mon) as the screen fills it.
         Public Sub Insert_SukienKhac_Thi(sk As Sukien_lop, ID_lop As Integer)
             X("INSERT INTO PLAN_KeHoachMonChiTiet_Thi (ID_kh_mon, ID_lop, Thu, Tiet, So_tiet, Mo_ta, Hinh_thuc) VALUES (@m, @l, @thu, @tiet, @st, @mt, @ht)",
-              P("@m", sk.ID_kh_tuan), P("@l", ID_lop), P("@thu", CInt(sk.Thu)), P("@tiet", sk.Tiet), P("@st", sk.So_tiet), P("@mt", sk.Mo_ta), P("@ht", sk.Hinh_thuc))
+              P("@m", sk.ID_kh_tuan), P("@l", ID_lop), P("@thu", sk.Thu), P("@tiet", sk.Tiet), P("@st", sk.So_tiet), P("@mt", sk.Mo_ta), P("@ht", sk.Hinh_thuc))
         End Sub
 
         Public Sub Update_SukienKhac_Thi(sk As Sukien_lop, ID_lop As Integer)
             X("UPDATE PLAN_KeHoachMonChiTiet_Thi SET Thu = @thu, Tiet = @tiet, So_tiet = @st, Mo_ta = @mt, Hinh_thuc = @ht WHERE ID_kh_mon = @m AND ID_lop = @l",
-              P("@m", sk.ID_kh_tuan), P("@l", ID_lop), P("@thu", CInt(sk.Thu)), P("@tiet", sk.Tiet), P("@st", sk.So_tiet), P("@mt", sk.Mo_ta), P("@ht", sk.Hinh_thuc))
+              P("@m", sk.ID_kh_tuan), P("@l", ID_lop), P("@thu", sk.Thu), P("@tiet", sk.Tiet), P("@st", sk.So_tiet), P("@mt", sk.Mo_ta), P("@ht", sk.Hinh_thuc))
         End Sub
 
         Private Const ThiSql As String = "SELECT l.Ten_lop, m.Ky_hieu, m.Ten_mon, bm.Bo_mon, t.Ngay_thi, t.Cap_tiet_thi, t.Thoi_gian_thi, t.So_tiet_thi, t.Lan_thi, t.Mo_ta " &
