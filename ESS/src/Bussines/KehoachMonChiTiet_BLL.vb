@@ -222,8 +222,7 @@ Namespace ESS.Bussines
             Dim ID_kh_mon As Integer = N(rTarget("ID_kh_mon"))
             For Each c As DataColumn In rSample.Table.Columns
                 If Not c.ColumnName.StartsWith("T.") OrElse Not IsNumeric(c.ColumnName.Substring(2)) Then Continue For
-                Dim v As Integer = N(rSample(c))
-                WriteWeek(ID_kh_mon, CInt(c.ColumnName.Substring(2)), v)
+                WriteWeek(ID_kh_mon, CInt(c.ColumnName.Substring(2)), N(rSample(c)))
                 If dtSource.Columns.Contains(c.ColumnName) Then rTarget(c.ColumnName) = rSample(c)
             Next
         End Sub
