@@ -691,8 +691,7 @@ Namespace SqlServerStandIn
 
         Private Sub AlterTable(t As List(Of Tok))
             t = TSqlRewriter.StripDbo(t)
-            Dim tableTok = t(2)
-            Dim tn = _rw.Render({tableTok}.ToList())
+            Dim tn = _rw.Render({t(2)}.ToList())
             Dim j = 3
             Dim kw = t(j).Kw
             If kw = "ADD" AndAlso j + 1 < t.Count AndAlso Not t(j + 1).Is_("CONSTRAINT", "PRIMARY", "FOREIGN", "UNIQUE", "CHECK") Then

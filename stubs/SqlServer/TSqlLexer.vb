@@ -96,8 +96,7 @@ Namespace SqlServerStandIn
                     Dim s = i
                     i += 1
                     While i < n AndAlso (Char.IsLetterOrDigit(sql(i)) OrElse sql(i) = "_"c OrElse sql(i) = "@"c OrElse sql(i) = "#"c OrElse sql(i) = "$"c) : i += 1 : End While
-                    Dim w = sql.Substring(s, i - s)
-                    r.Add(New Tok(If(c = "@"c, TokKind.Var, TokKind.Word), w))
+                    r.Add(New Tok(If(c = "@"c, TokKind.Var, TokKind.Word), sql.Substring(s, i - s)))
                 Else
                     Dim two = If(i + 1 < n, sql.Substring(i, 2), "")
                     If two = "<>" OrElse two = "<=" OrElse two = ">=" OrElse two = "!=" OrElse two = "+=" OrElse two = "-=" OrElse two = "::" OrElse two = "||" Then

@@ -167,8 +167,7 @@ Namespace DevExpress.XtraReports.UI
             While Peek(".")
                 pos += 1
                 Dim name = ReadIdent()
-                Dim args = ParseArgs()
-                p = MakeCall(name, args)
+                p = MakeCall(name, ParseArgs())
             End While
             Return p
         End Function
