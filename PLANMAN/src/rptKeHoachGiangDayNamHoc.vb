@@ -21,7 +21,7 @@ Public Class rptKeHoachGiangDayNamHoc
             ' means text "07" looks up "7".
             Dim dt As DataTable = dictLop(CStr(idLop))
             Dim subReport As rptKeHoachGiangDayNamHoc_Sub = CType(Me.XrSubreport1.ReportSource, rptKeHoachGiangDayNamHoc_Sub)
-            subReport.oa(dt)
+            subReport.Binding(dt)
         Catch ex As Exception
             e.Cancel = True
         End Try

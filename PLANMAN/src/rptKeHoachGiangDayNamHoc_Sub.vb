@@ -1,10 +1,10 @@
 ''' <summary>
-''' The teaching plan of one class under rptKeHoachGiangDayNamHoc: its caller passes the class's table to oa.
+''' The teaching plan of one class under rptKeHoachGiangDayNamHoc: its caller passes the class's table to Binding.
 ''' </summary>
 Public Class rptKeHoachGiangDayNamHoc_Sub
     Inherits rptDanhSachBang
 
-    Public Sub oa(dt As DataTable)
+    Public Sub Binding(dt As DataTable)
         ShowTable(dt, "")
     End Sub
 End Class

@@ -28,7 +28,7 @@ Public Class rptTienDoDaoTao_TheoBoMon
             ' and the catch skips filling the sub-report.
             Dim dt As DataTable = dictBoMon(idBoMon)
             Dim rpt As rptTienDoDaoTao_TheoBoMon_Sub = DirectCast(XrSubreport1.ReportSource, rptTienDoDaoTao_TheoBoMon_Sub)
-            rpt.qm(dt, dtKeHoachTuan)
+            rpt.Binding(dt, dtKeHoachTuan)
         Catch ex As Exception
 
         End Try

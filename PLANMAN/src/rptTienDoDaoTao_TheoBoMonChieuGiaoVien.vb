@@ -23,7 +23,7 @@ Public Class rptTienDoDaoTao_TheoBoMonChieuGiaoVien
             Dim dt = dictBoMon(id_pb)
             Dim rpt As rptTienDoDaoTao_TheoBoMonChieuGiaoVien_Sub
             rpt = XrSubreport1.ReportSource
-            rpt.rptTienDoDaoTao_TheoBoMon_Sub(dt, dtKeHoachTuan)
+            rpt.Binding(dt, dtKeHoachTuan)
         Catch ex As Exception
         End Try
     End Sub

@@ -8,7 +8,7 @@ Public Class rptTienDoDaoTao_TheoBoMonChieuGiaoVien_Sub
     ''' the week columns a second time.
     ''' </summary>
     Dim isCheckDraw As Boolean = True
-    Public Sub rptTienDoDaoTao_TheoBoMon_Sub(ByVal dt As DataTable, ByVal dtKeHoachTuan As DataTable)
+    Public Sub Binding(ByVal dt As DataTable, ByVal dtKeHoachTuan As DataTable)
         Tieu_de_ten_truong.Text = gTieu_de_ten_truong
         Tieu_de_chuc_danh_1.Text = gTieu_de_chuc_danh1
         Tieu_de_nguoi_ky_1.Text = gTieu_de_nguoi_ky3

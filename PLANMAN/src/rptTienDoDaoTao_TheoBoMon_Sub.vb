@@ -7,7 +7,7 @@ Imports DevExpress.XtraPrinting
 ''' </summary>
 Public Class rptTienDoDaoTao_TheoBoMon_Sub
     Dim isCheckDraw As Boolean = True
-    Public Sub qm(ByVal dt As DataTable, dtKeHoachTuan As DataTable)
+    Public Sub Binding(ByVal dt As DataTable, dtKeHoachTuan As DataTable)
         Tieu_de_ten_truong.Text = gTieu_de_ten_truong
         Tieu_de_chuc_danh_1.Text = gTieu_de_chuc_danh1
         Tieu_de_chuc_danh_2.Text = gTieu_de_chuc_danh2

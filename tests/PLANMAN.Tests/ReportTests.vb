@@ -105,9 +105,9 @@ Public Class ReportTests
         Next
         rows.Rows.Add("TD-M1", "TD-CB1", "Môn tiến độ")
         Dim byMon As New rptTienDoDaoTao_TheoBoMon_Sub()
-        byMon.qm(rows, weeks)
+        byMon.Binding(rows, weeks)
         Dim byLecturer As New rptTienDoDaoTao_TheoBoMonChieuGiaoVien_Sub()
-        byLecturer.rptTienDoDaoTao_TheoBoMon_Sub(rows, weeks)
+        byLecturer.Binding(rows, weeks)
         For Each report As DevExpress.XtraReports.UI.XtraReport In {byMon, byLecturer}
             report.CreateDocument()
             Dim bricks = report.Pages.Cast(Of DevExpress.XtraPrinting.Page)().SelectMany(Function(p) p.Bricks).ToList()
