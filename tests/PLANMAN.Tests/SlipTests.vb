@@ -378,7 +378,7 @@ Public Class SlipTests
                 frm.luDot.EditValue = run
                 Dim v = frm.grvDanhSach
                 Assert.Equal({sk(0) & ":0.0", sk(1) & ":0.5", sk(2) & ":0.5"},
-                             Enumerable.Range(0, v.DataRowCount).Select(Function(h) v.GetRowCellValue(h, "ID_su_kien") & ":" & v.GetRowCellValue(h, "Thu") & "." & v.GetRowCellValue(h, "Tiet")).OrderBy(Function(s) s).ToArray())
+                             Enumerable.Range(0, v.DataRowCount).OrderBy(Function(h) CInt(v.GetRowCellValue(h, "ID_su_kien"))).Select(Function(h) v.GetRowCellValue(h, "ID_su_kien") & ":" & v.GetRowCellValue(h, "Thu") & "." & v.GetRowCellValue(h, "Tiet")).ToArray())
             End Using
         Finally
             mdlCommon.gMa_truong = school
