@@ -1171,7 +1171,7 @@ Public Class lorlaVia_ThoiKhoaBieuMain
                                 sk.So_tiet = soTiet_tuan
                                 soTiet_tuan = 0
                             ElseIf soTiet_tuan = 8 Or soTiet_tuan = 7 Or soTiet_tuan = 6 Then
-                                sk.So_tiet = soTiet_tuan
+                                sk.So_tiet = 3
                                 soTiet_tuan = soTiet_tuan - 3
                             ElseIf soTiet_tuan = 5 Or soTiet_tuan = 4 Then
                                 sk.So_tiet = 2

@@ -444,6 +444,24 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
+    Public Sub ThoiKhoaBieuTheoDot_MakesAt3PeriodsASessionForAClassOf7PeriodsAWeek()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        ' 7 periods a week and no session: sessions of 3, 2 and 2 periods, 7 in all
+        Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET So_tiet_tuan = 7, Tu_ngay = '2030-09-03', Den_ngay = '2030-09-16' WHERE ID_lop_tc = " & tc(3))
+        Try
+            Using frm = OpenPeriod(tc(0))
+                frm.btnTaoSK.PerformClick()
+            End Using
+            Assert.Equal({3, 2, 2}, Connect.SelectTable("SELECT So_tiet FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY ID").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        Finally
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ThoiKhoaBieuTheoDot_FindsTheClassesOfASubjectByTheStartOfItsCode()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
