@@ -1106,7 +1106,7 @@ Public Class lorlaVia_ThoiKhoaBieuMain
                     Case 7, 8
                         soSK = 3
                 End Select
-                sSQL = "SELECT So_tiet FROM PLAN_SuKiensTinChi_TC WHERE ID_lop_tc=" & idLopTC
+                sSQL = "SELECT ID, So_tiet FROM PLAN_SuKiensTinChi_TC WHERE ID_lop_tc=" & idLopTC
                 Dim dtsk As DataTable = dmBLL.LoadDanhMuc(sSQL)
                 Dim passloop As Boolean = False
                 ' On the first pass, a class that already has events gets those rows rewritten

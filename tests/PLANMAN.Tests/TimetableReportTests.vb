@@ -462,6 +462,24 @@ Public Class TimetableReportTests
     End Sub
 
     <Fact>
+    Public Sub ThoiKhoaBieuTheoDot_KeepsOneSessionOfAClassWhosePeriodsAWeekFellTo2()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = TimetableScreenTests.MakeCreditClass(ids)
+        ' the class had two 3-period sessions and now has 2 periods a week: one session of 2 periods is left
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & tc(3) & ", 3, 0, 3, '2030-09-03', '2030-09-16')")
+        Connect.Execute("UPDATE PLAN_LopTinChi_TC SET So_tiet_tuan = 2, Tu_ngay = '2030-09-03', Den_ngay = '2030-09-16' WHERE ID_lop_tc = " & tc(3))
+        Try
+            Using frm = OpenPeriod(tc(0))
+                frm.btnTaoSK.PerformClick()
+            End Using
+            Assert.Equal({2}, Connect.SelectTable("SELECT So_tiet FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY ID").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))))
+        Finally
+            TimetableScreenTests.DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ThoiKhoaBieuTheoDot_FindsTheClassesOfASubjectByTheStartOfItsCode()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
