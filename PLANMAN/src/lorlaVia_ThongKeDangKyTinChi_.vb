@@ -235,7 +235,7 @@ Public Class lorlaVia_ThongKeDangKyTinChi_
                     Dim TKB_Lop_tc_den As Integer
                     ' The timetable values are fetched before the dialog opens because the dialog and
                     ' Chuyen_Lop both receive them.
-                    Bus.TKB_Lop_tin_chi(ID_lop_tc_den, TKB_Lop_tc_tu, TKB_Lop_tc_den)
+                    Bus.TKB_Lop_tin_chi(ID_lop_tc_tu, TKB_Lop_tc_tu, TKB_Lop_tc_den)
                     Dim ID_dot As Integer = luDot.EditValue
 
                     Dim Frm_Dialogue = New lorlaVia_ThongKeDangKyTinChiChonLop(ID_dot, dtSource, ID_mon_tc, ID_lop_tc_tu, So_sv_dang_ky, TKB_Lop_tc_tu, TKB_Lop_tc_den)
