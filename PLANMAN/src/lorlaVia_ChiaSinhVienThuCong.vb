@@ -427,7 +427,7 @@ WHERE ISNULL(a.SBD,'') <> '' AND b.ID_mons = {0} AND b.ID_dot_thi = {1} AND b.[G
 
                         For i As Integer = 0 To dtCheck.Rows.Count - 1
                             ' Nếu đã chia được đủ số lượng ở 1 phòng rồi thì giờ nhảy sang phòng khác
-                            If DaChiaSv = SoLuongMoiPhongCanPhaiChia Then
+                            If DaChiaSv >= SoLuongMoiPhongCanPhaiChia Then
                                 Exit For
                             End If
                             If dtCheck.Rows(i)("Da_chia") = 0 Then
@@ -464,7 +464,7 @@ WHERE ISNULL(a.SBD,'') <> '' AND b.ID_mons = {0} AND b.ID_dot_thi = {1} AND b.[G
                                 ' is full stay on the unplaced list.
                                 For i As Integer = 0 To dtCheck.Rows.Count - 1
                                     ' Nếu đã chia được đủ số lượng ở 1 phòng rồi thì giờ nhảy sang phòng khác
-                                    If DaChiaSv = SoLuongCanChia Then
+                                    If DaChiaSv >= SoLuongCanChia Then
                                         Exit For
                                     End If
                                     If dtCheck.Rows(i)("Da_chia") = 0 Then

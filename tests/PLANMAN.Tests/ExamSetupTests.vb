@@ -823,4 +823,26 @@ Public Class ExamSetupTests
             RemoveChia(k)
         End Try
     End Sub
+    ' Students added by hand to two chosen rooms go to the room with free seats, not to one that already holds more than its size.
+    <Fact>
+    Public Sub ChiaSinhVienThuCong_AddsTheTickedStudentsToTheRoomWithFreeSeats_NotToAnOverfullOne()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Dim full = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & k(0) & ", N'990041', 0, 0, N'P 1', 1)")
+        Dim free = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & k(0) & ", N'990041', 0, 0, N'P 2', 3)")
+        Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv, ID_loai_doi_tuong_thi) VALUES (" & full & ", N'00000000-0000-0000-0000-0000000000f1', 0), (" & full & ", N'00000000-0000-0000-0000-0000000000f2', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ChiaSinhVienThuCong(full, k(0), 990041, 0, 0), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.cmbID_phong.SetEditValue(full & ", " & free)
+                Dim v = frm.grvDanhSachTapSinhVien
+                v.SetRowCellValue(Enumerable.Range(0, v.RowCount).First(Function(h) Equals(v.GetRowCellValue(h, "Ma_sv"), "CP-SV3")), "Chon", True)
+                frm.btnThemSv.PerformClick()
+            End Using
+            Assert.Equal("P 1:CP-SV1,P 1:CP-SV2,P 2:CP-SV3", String.Join(",", Connect.SelectTable("SELECT p.Ten_phong, s.Ma_sv FROM TCT_DotThi_ThiSinh t JOIN TCT_DotThi_Phong p ON p.ID_dot_thi_phong = t.ID_dot_thi_phong JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE p.ID_dot_thi = " & k(0) & " ORDER BY p.Ten_phong, s.Ma_sv").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+        Finally
+            RemoveChia(k)
+        End Try
+    End Sub
 End Class
