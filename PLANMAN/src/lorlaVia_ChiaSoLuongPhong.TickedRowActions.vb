@@ -66,9 +66,9 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                         ' rooms just created.
                         Connect.Execute("UPDATE TCT_DotThi_DuKienMoPhong SET Si_so_max = " & sucChua_max & ", So_luong_phong = " & soPhong & " WHERE ID_dot_thi_du_kien = " & tblQRow("ID_dot_thi_du_kien"))
                     Else
-                        ' When the existing room count already equals the computed one, neither
-                        ' the room sizes nor the plan row are rewritten, even if the capacity
-                        ' changed.
+                        ' When the existing room count already equals the computed one, no room
+                        ' is added or deleted, but the room sizes and the plan row are still
+                        ' rewritten for the typed capacity and the current total.
                         If soPhong < tblPhong.Rows.Count Then
                             'Xóa
                             Dim so_phong_xoa As Integer = tblPhong.Rows.Count - soPhong
@@ -99,7 +99,7 @@ Partial Public Class lorlaVia_ChiaSoLuongPhong
                                 tong_sv = tong_sv + sucChua_Ko_Chia_Hetr
                             Next
                             Connect.Execute("UPDATE TCT_DotThi_DuKienMoPhong SET Si_so_max = " & sucChua_Ko_Chia_Hetr & ", So_luong_phong = " & tblPhong.Rows.Count & " WHERE ID_dot_thi_du_kien = " & tblQRow("ID_dot_thi_du_kien"))
-                        ElseIf soPhong > tblPhong.Rows.Count Then
+                        ElseIf soPhong >= tblPhong.Rows.Count Then
                             'Thêm vào
                             Dim so_phong_them As Integer = soPhong - tblPhong.Rows.Count
                             For i = 0 To so_phong_them - 1

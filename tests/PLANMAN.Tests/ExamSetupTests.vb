@@ -750,6 +750,24 @@ Public Class ExamSetupTests
             RemoveChia(k)
         End Try
     End Sub
+    ' Divided again at the typed capacity into as many rooms as it already has, the subject's rooms and plan row take the new sizes.
+    <Fact>
+    Public Sub ChiaSoLuongPhong_RewritesTheRoomSizesWhenTheTickedSubjectKeepsItsNumberOfRooms()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Connect.Execute("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & k(0) & ", N'990041', 0, 0, N'P 1', 1), (" & k(0) & ", N'990041', 0, 0, N'P 2', 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenChia(year, k(0))
+                frm.grvDanhSach.SetRowCellValue(0, "Chon", True)
+                DirectoryScreenTests.Steps(Sub() frm.btnChiTheoSoLuongTichNhieu.PerformClick(), "Yes,OK=2")
+            End Using
+            Assert.Equal("P 1:2,P 2:1", String.Join(",", Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & k(0) & " ORDER BY Ten_phong").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+            Assert.Equal("2:2", String.Join(",", Connect.SelectTable("SELECT Si_so_max, So_luong_phong FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & k(0)).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+        Finally
+            RemoveChia(k)
+        End Try
+    End Sub
     ' A period made by another lecturer, who has not given the user access, is listed only when all periods are shown.
     <Fact>
     Public Sub DotThiTheoKy_ListsOtherLecturersPeriodsOnlyWhenAllAreShown()
