@@ -750,6 +750,24 @@ Public Class ExamSetupTests
             RemoveChia(k)
         End Try
     End Sub
+    ' Divided again at the typed capacity into as many rooms as it already has, the subject's rooms and plan row take the new sizes.
+    <Fact>
+    Public Sub ChiaSoLuongPhong_RewritesTheRoomSizesWhenTheTickedSubjectKeepsItsNumberOfRooms()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Connect.Execute("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & k(0) & ", N'990041', 0, 0, N'P 1', 1), (" & k(0) & ", N'990041', 0, 0, N'P 2', 1)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm = OpenChia(year, k(0))
+                frm.grvDanhSach.SetRowCellValue(0, "Chon", True)
+                DirectoryScreenTests.Steps(Sub() frm.btnChiTheoSoLuongTichNhieu.PerformClick(), "Yes,OK=2")
+            End Using
+            Assert.Equal("P 1:2,P 2:1", String.Join(",", Connect.SelectTable("SELECT Ten_phong, Si_so FROM TCT_DotThi_Phong WHERE ID_dot_thi = " & k(0) & " ORDER BY Ten_phong").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+            Assert.Equal("2:2", String.Join(",", Connect.SelectTable("SELECT Si_so_max, So_luong_phong FROM TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = " & k(0)).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+        Finally
+            RemoveChia(k)
+        End Try
+    End Sub
     ' A period made by another lecturer, who has not given the user access, is listed only when all periods are shown.
     <Fact>
     Public Sub DotThiTheoKy_ListsOtherLecturersPeriodsOnlyWhenAllAreShown()
@@ -819,6 +837,28 @@ Public Class ExamSetupTests
             End Using
             Assert.Equal("CP-SV1,CP-SV3", added)
             Assert.Equal("CP-SV3", inRoom())
+        Finally
+            RemoveChia(k)
+        End Try
+    End Sub
+    ' Students added by hand to two chosen rooms go to the room with free seats, not to one that already holds more than its size.
+    <Fact>
+    Public Sub ChiaSinhVienThuCong_AddsTheTickedStudentsToTheRoomWithFreeSeats_NotToAnOverfullOne()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim k = ChiaData(year)
+        Dim full = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & k(0) & ", N'990041', 0, 0, N'P 1', 1)")
+        Dim free = NewId("INSERT INTO TCT_DotThi_Phong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, Ten_phong, Si_so) VALUES (" & k(0) & ", N'990041', 0, 0, N'P 2', 3)")
+        Connect.Execute("INSERT INTO TCT_DotThi_ThiSinh (ID_dot_thi_phong, ID_sv, ID_loai_doi_tuong_thi) VALUES (" & full & ", N'00000000-0000-0000-0000-0000000000f1', 0), (" & full & ", N'00000000-0000-0000-0000-0000000000f2', 0)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ChiaSinhVienThuCong(full, k(0), 990041, 0, 0), answer As New Dialogs("Yes")
+                frm.Show()
+                frm.cmbID_phong.SetEditValue(full & ", " & free)
+                Dim v = frm.grvDanhSachTapSinhVien
+                v.SetRowCellValue(Enumerable.Range(0, v.RowCount).First(Function(h) Equals(v.GetRowCellValue(h, "Ma_sv"), "CP-SV3")), "Chon", True)
+                frm.btnThemSv.PerformClick()
+            End Using
+            Assert.Equal("P 1:CP-SV1,P 1:CP-SV2,P 2:CP-SV3", String.Join(",", Connect.SelectTable("SELECT p.Ten_phong, s.Ma_sv FROM TCT_DotThi_ThiSinh t JOIN TCT_DotThi_Phong p ON p.ID_dot_thi_phong = t.ID_dot_thi_phong JOIN STU_HoSoSinhVien s ON s.ID_sv = t.ID_sv WHERE p.ID_dot_thi = " & k(0) & " ORDER BY p.Ten_phong, s.Ma_sv").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
         Finally
             RemoveChia(k)
         End Try
