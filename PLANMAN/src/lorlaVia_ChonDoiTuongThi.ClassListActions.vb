@@ -328,8 +328,8 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
                     Dim Lop_TC_chon() As DataRow = dvDaChon.Select(dkTimKiem)
                     If Lop_TC_chon.Length > 0 Then
                         ' The administrative class name for this credit class is written into the
-                        ' Ngay_ket_thuc column of the row.
-                        dv(i)("Ngay_ket_thuc") = Connect.SelectTable("SELECT dbo.getTenLopHanhChinhByLopTinChi(" & dv(i)("ID_lop_tc") & ")", False, CType(300, CacheConnect.CacheExpiryTime)).Rows(0)(0)
+                        ' Pham_vi column of the row.
+                        dv(i)("Pham_vi") = Connect.SelectTable("SELECT dbo.getTenLopHanhChinhByLopTinChi(" & dv(i)("ID_lop_tc") & ")", False, CType(300, CacheConnect.CacheExpiryTime)).Rows(0)(0)
                     End If
                 Next
 

@@ -33,9 +33,9 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
                 ' only 3 lookups are made.
                 Dim rows As DataRow() = dtChon.Select("ID_lop_tc = " & dv(i)("ID_lop_tc"))
                 If rows.Length > 0 Then
-                    ' The result is written into the bound row's Ngay_ket_thuc column only; the
+                    ' The result is written into the bound row's Pham_vi column only; the
                     ' function call is cached for five minutes.
-                    dv(i)("Ngay_ket_thuc") = Connect.SelectTable("SELECT dbo.getTenLopHanhChinhByLopTinChi(" & dv(i)("ID_lop_tc") & ")", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
+                    dv(i)("Pham_vi") = Connect.SelectTable("SELECT dbo.getTenLopHanhChinhByLopTinChi(" & dv(i)("ID_lop_tc") & ")", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
                 End If
             Next
         Catch ex As Exception

@@ -171,7 +171,7 @@ DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", mdv(i
                     Dim row_ As DataRow()
                     row_ = view.Select("ID_lop_tc = " & mdv(i)("ID_lop_tc"))
                     If row_.Length > 0 Then
-                        mdv(i)("Ngay_ket_thuc") = Connect.SelectTable("SELECT dbo.getTenLopHanhChinhByLopTinChi(" & mdv(i)("ID_lop_tc") & ")", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
+                        mdv(i)("Pham_vi") = Connect.SelectTable("SELECT dbo.getTenLopHanhChinhByLopTinChi(" & mdv(i)("ID_lop_tc") & ")", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
                     End If
                 Next
             Catch ex As Exception
@@ -234,7 +234,7 @@ DELETE TCT_DotThi_DuKienMoPhong WHERE ID_dot_thi = {0} AND ID_mons = {1}", mdv(i
                     Dim row_ As DataRow()
                     row_ = view.Select("ID_lop_tc = " & mdv(i)("ID_lop_tc"))
                     If row_.Length > 0 Then
-                        mdv(i)("Ngay_ket_thuc") = Connect.SelectTable("SELECT dbo.getTenLopHanhChinhByLopTinChi(" & mdv(i)("ID_lop_tc") & ")", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
+                        mdv(i)("Pham_vi") = Connect.SelectTable("SELECT dbo.getTenLopHanhChinhByLopTinChi(" & mdv(i)("ID_lop_tc") & ")", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
                     End If
                 Next
             Catch ex As Exception

@@ -217,7 +217,8 @@ Public Class ScreenAuditTests
                         If v Is d.grvDanhSach Then d.btnLoadNgayKetThuc_.PerformClick() Else d.btnLoadNgayKetThuc.PerformClick()
                         Assert.Equal(New Date(Year, 12, 18), CDate(v.GetRowCellValue(h, "Ngay_ket_thuc")))
                         If v Is d.grvDanhSach Then d.btnLoadPhamViLop_.PerformClick() Else d.btnLoadPhamViLop.PerformClick()
-                        Assert.Equal("XT lớp A", v.GetRowCellValue(h, "Ngay_ket_thuc"))
+                        Assert.Equal("XT lớp A", v.GetRowCellValue(h, "Pham_vi"))
+                        Assert.Equal(New Date(Year, 12, 18), CDate(v.GetRowCellValue(h, "Ngay_ket_thuc")))
                     Next
                 End Sub)
         Finally
