@@ -91,6 +91,7 @@ Public Class lorlaVia_DotDangKyVALLALIN
                 item.Ky_phu = chkKy_phu.Checked
                 item.Hoc_tu_nguyen = chkHoc_tu_nguyen.Checked
                 item.Chon_dang_ky = chkChon_dang_ky.Checked
+                item.Khoa_xep_TKB = chkKhoaXepTKB.Checked
                 item.Mo_ta_chi_tiet = txtMo_ta_chi_tiet.Text.Trim
                 item.Tu_nam = CInt(cmbTuNam.Text)
                 item.Den_nam = CInt(cmbDenNam.Text)

@@ -292,6 +292,34 @@ Public Class CatalogueScreenTests
         End Try
     End Sub
 
+    ' A period added for a term, year and round that already exist updates that period, with its timetable lock ticked.
+    <Fact>
+    Public Sub DotDangKyVALLALIN_AnExistingPeriodUpdatedFromAnAddKeepsTheTimetableLockTicked()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim namHoc = year & "-" & (year + 1)
+        Dim kh = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "') SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (2, N'" & namHoc & "', 1, 2)" & vbCrLf &
+                        "INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 1, '" & year & "-09-01', '" & year & "-09-07'), (" & kh & ", 2, '" & year & "-09-08', '" & year & "-09-14')")
+        Dim ky = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Khoa_xep_TKB) VALUES (2, N'" & namHoc & "', 1, 0) SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using d As New lorlaVia_DotDangKyVALLALIN(), answer As New Dialogs("Yes")
+                d.Show()
+                d.cmbNam_hoc.SelectedValue = year
+                ' the weeks are read when the term changes
+                d.cmbHoc_ky.SelectedValue = 1
+                d.cmbHoc_ky.SelectedValue = 2
+                d.cmbDot.SelectedValue = 1
+                d.chkKhoaXepTKB.Checked = True
+                d.btnLuu.PerformClick()
+            End Using
+            Assert.True(CBool(Connect.ExecuteScalar("SELECT Khoa_xep_TKB FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Nam_hoc = N'" & namHoc & "'" & vbCrLf & "DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & kh & vbCrLf &
+                            "DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & namHoc & "'" & vbCrLf & "DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DotDangKyNew_StoresTheChosenClassification_WithTheSemesterLeftEmpty()
         Dim year As Integer = Date.Today.Year + 4
