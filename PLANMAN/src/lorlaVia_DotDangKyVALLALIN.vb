@@ -110,6 +110,7 @@ Public Class lorlaVia_DotDangKyVALLALIN
                     End If
                 Else
                     ky_dang_ky = mdr("Ky_dang_ky")
+                    item.Ky_dang_ky = ky_dang_ky
                     mcls.CapNhat_ESSHocKyDangKyVALLALIN(item)
                 End If
                 ' Errors from this update are swallowed, so the dialog still closes after the main

@@ -320,6 +320,30 @@ Public Class CatalogueScreenTests
         End Try
     End Sub
 
+    ' A period opened for editing and moved to another round is saved on itself.
+    <Fact>
+    Public Sub DotDangKyVALLALIN_APeriodMovedToAnotherRoundIsSavedOnItself()
+        Dim year As Integer = Date.Today.Year + 4
+        Dim namHoc = year & "-" & (year + 1)
+        Dim kh = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "') SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (2, N'" & namHoc & "', 1, 2)" & vbCrLf &
+                        "INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 1, '" & year & "-09-01', '" & year & "-09-07'), (" & kh & ", 2, '" & year & "-09-08', '" & year & "-09-14')")
+        Dim ky = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan, Tu_nam, Den_nam, Chon_dang_ky, Hoc_tu_nguyen, Ky_phu) VALUES (2, N'" & namHoc & "', 1, 1, 2, " & year & ", " & year & ", 0, 0, 0) SELECT @@IDENTITY"))
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim row = Connect.SelectTable("SELECT * FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky).Rows(0)
+            Using d As New lorlaVia_DotDangKyVALLALIN(row), answer As New Dialogs("Yes")
+                d.Show()
+                d.cmbDot.SelectedValue = 2
+                d.btnLuu.PerformClick()
+            End Using
+            Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT Dot FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Nam_hoc = N'" & namHoc & "'" & vbCrLf & "DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & kh & vbCrLf &
+                            "DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'" & namHoc & "'" & vbCrLf & "DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DotDangKyNew_StoresTheChosenClassification_WithTheSemesterLeftEmpty()
         Dim year As Integer = Date.Today.Year + 4
