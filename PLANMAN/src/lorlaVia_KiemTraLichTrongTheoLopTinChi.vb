@@ -118,7 +118,7 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
 
             ' Keeps only events of classes that share at least one student with the chosen class
             ' in this term.
-            sql = sql & " AND a.ID_lop_tc IN (SELECT DISTINCT x.ID_lop_tc FROM STU_DanhSachLopTinChi x JOIN " & _
+            sql = sql & " AND (a.ID_lop_tc IN (SELECT DISTINCT x.ID_lop_tc FROM STU_DanhSachLopTinChi x JOIN " & _
                             " PLAN_LopTinChi_TC y On y.ID_lop_tc = x.ID_lop_tc JOIN " & _
                             " PLAN_MonTinChi_TC z ON z.ID_mon_tc = y.ID_mon_tc JOIN " & _
                             " PLAN_HocKyDangKy_TC w ON w.Ky_dang_ky = z.Ky_dang_ky " & _
@@ -147,6 +147,7 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
                             " WHERE [14].Hoc_ky = " & CInt(cmbHoc_ky.Text) & " AND [14].Nam_hoc = '" & cmbNam_hoc.Text.Replace("'", "''") & "' AND [11].ID_phong = " & cmbPhongHoc.EditValue & " ) "
                 End If
             End If
+            sql = sql & ")"
             Data = Connect.SelectTable(sql, False, CacheConnect.CacheExpiryTime.FiveMinutes)
 
             ' With no rows the previous grid stays on screen, although the lists were already
@@ -442,7 +443,7 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
                           " )"
             Dim bl As Boolean = True
 
-            sql = sql & " AND a.ID_lop_tc IN (SELECT DISTINCT x.ID_lop_tc FROM STU_DanhSachLopTinChi x JOIN " & _
+            sql = sql & " AND (a.ID_lop_tc IN (SELECT DISTINCT x.ID_lop_tc FROM STU_DanhSachLopTinChi x JOIN " & _
                             " PLAN_LopTinChi_TC y On y.ID_lop_tc = x.ID_lop_tc JOIN " & _
                             " PLAN_MonTinChi_TC z ON z.ID_mon_tc = y.ID_mon_tc JOIN " & _
                             " PLAN_HocKyDangKy_TC w ON w.Ky_dang_ky = z.Ky_dang_ky " & _
@@ -467,6 +468,7 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
                             " WHERE [14].Hoc_ky = " & CInt(cmbHoc_ky.Text) & " AND [14].Nam_hoc = '" & cmbNam_hoc.Text.Replace("'", "''") & "' AND [11].ID_phong = " & cmbPhongHoc.EditValue & " ) "
                 End If
             End If
+            sql = sql & ")"
             Data = Connect.SelectTable(sql, False, CacheConnect.CacheExpiryTime.FiveMinutes)
 
             ' Here t is the weekday and th the period, the reverse of the names in btnTai_Click.

@@ -554,6 +554,37 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
+    ' "Kiểm tra lịch trống" of a session (lorlaVia_KiemTraLichTrongTheoLopTinChi, from the session list of screen 203) with the
+    ' lecturer's timetable added: the lecturer's session of another class in weeks 20-22 leaves its cells free in weeks 1-5.
+    <Fact>
+    Public Sub KiemTraLichTrong_TheLecturersSessionOutsideTheWeeksChosenLeavesItsCellsFree()
+        Dim year = Date.Today.Year + 4
+        Dim namHoc = year & "-" & (year + 1)
+        Const gv = "00000000-0000-0000-0000-0000000000f1"
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot) VALUES (2, N'" & namHoc & "', 1)")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KTL-M', N'Môn lịch trống')")
+        Dim mtc = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon) VALUES (" & ky & ", " & mon & ")")
+        Dim tc1 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & mtc & ", N'KTL-01')")
+        Dim tc2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & mtc & ", N'KTL-02')")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky) VALUES (N'KTL-SV', " & tc1 & ", 0)" & vbCrLf &
+                        "INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, ID_cb) VALUES (" & tc1 & ", 4, 6, 2, 1, 5, N'" & gv & "'), (" & tc2 & ", 2, 0, 3, 20, 22, N'" & gv & "')")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim sk As New ESS.Bussines.Su_kienModel With {.ID_lop_tc = tc1, .ID_cb = gv, .Tu_tuan = 1, .Den_tuan = 5, .Ten_lop_tc = "KTL-01"}
+            Using answer As New TimetableGridTests.Modals(), frm As New lorlaVia_KiemTraLichTrongTheoLopTinChi(sk, 2, namHoc)
+                frm.Show()
+                frm.chkChieuGiaoVien.Checked = True
+                frm.btnTai.PerformClick()
+                Dim grid = CType(frm.grcDanhSach.DataSource, DataTable)
+                Assert.Equal({True, False}, {CBool(grid.Rows(6)("T_4_show")), CBool(grid.Rows(0)("T_2_show"))})
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (" & tc1 & ", " & tc2 & ")" & vbCrLf & "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & tc1 & vbCrLf &
+                            "DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & mtc & vbCrLf & "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & mtc & vbCrLf &
+                            "DELETE FROM dmMonHoc WHERE ID_mon = " & mon & vbCrLf & "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
+
     ' The manual timetable of screen 203 for the other schools (lorlaVia_XepThoiKhoaBieuThuCong) on the credit class's period,
     ' weeks 1 to lastWeek, as its "Xếp theo danh sách" opens it.
     Private Shared Function OpenThuCong(tc As Integer(), week1 As Integer, lastWeek As Integer) As lorlaVia_XepThoiKhoaBieuThuCong
