@@ -72,7 +72,7 @@ Public Class lorlaVia_SaoChepSuKienLopTinChi
             Dim dt As DataTable = ESSConnect.Connect.SelectTable(" SELECT a.ID_lop_tc, a.Ten_lop_hp, d.Ky_hieu, d.Ten_mon, b.So_tin_chi " & vbNewLine & _
                 " FROM PLan_LopTinChi_TC a JOIN " & vbNewLine & _
                 " PLan_MonTinChi_TC b ON b.ID_mon_tc = a.ID_mon_tc JOIN " & vbNewLine & _
-                " PLAN_HocKyDangKy_TC c ON b.ID_mon_tc = a.ID_mon_tc JOIN  " & vbNewLine & _
+                " PLAN_HocKyDangKy_TC c ON c.Ky_dang_ky = b.Ky_dang_ky JOIN  " & vbNewLine & _
                 " dmMonHoc d ON d.ID_mon = b.ID_mon " & vbNewLine & _
                 " WHERE c.Ky_dang_ky = " & mKy_dang_ky, False, ESSConnect.CacheConnect.CacheExpiryTime.FiveMinutes)
             'LỚP GỐC

@@ -586,6 +586,39 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
+    ' Its "Sao chép" opens the event copy dialog, whose source and target class lists hold the period's credit classes only,
+    ' not those of another period (here TKB-TC.K2).
+    <Fact>
+    Public Sub XepThoiKhoaBieuThuCong_TheCopyDialogListsOnlyThePeriodsClasses()
+        Dim ids = TimetableGridTests.MakePlan(2030)
+        Dim tc = MakeCreditClass(ids)
+        Dim ky2 = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_tuan, Den_tuan) VALUES (2, N'2030-2031', 1, 1, 2)")
+        Dim mtc2 = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & ky2 & ", " & tc(1) & ", N'TKB-TC')")
+        Dim ltc2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc2 & ", N'TKB-TC.K2', N'" & ids(4) & "', 1, 0, 0, 0)")
+        Dim listed As New List(Of String)
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim c = TryCast(f, lorlaVia_SaoChepSuKienLopTinChi)
+                                                              If c IsNot Nothing Then
+                                                                  For Each lu In {c.luLopGoc, c.luLopDich}
+                                                                      listed.Add(String.Join(",", CType(lu.Properties.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Ten_lop_hp")))))
+                                                                  Next
+                                                              End If
+                                                              Return False
+                                                          End Function), frm = OpenThuCong(tc, ids(1), 2)
+                frm.mnSaoChep.PerformClick()
+            End Using
+            Assert.Equal({"TKB-TC.1", "TKB-TC.1"}, listed)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc2)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & mtc2)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky2)
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
     ' With "lọc hiển thị lịch của lớp tín chỉ - theo giai đoạn của sự kiện" on, the class's timetable shows its own sessions of
     ' the chosen session's period, not those of another class of that period (here TKB-TC.2 on Thứ 2, periods 6-7).
     <Fact>
