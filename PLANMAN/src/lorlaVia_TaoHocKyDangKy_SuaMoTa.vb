@@ -13,6 +13,7 @@ Public Class lorlaVia_TaoHocKyDangKy_SuaMoTa
         mDot = Dot
         mHoc_ky = Hoc_ky
         mNam_hoc = Nam_hoc
+        mMo_ta_chi_tiet = Mo_ta_chi_tiet
 
         MyBase.ShowDialog()
     End Sub
@@ -23,6 +24,14 @@ Public Class lorlaVia_TaoHocKyDangKy_SuaMoTa
     Private Sub lorlaVia_HocKyDangKyAdd_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FillComboHocky(cmbHoc_ky)
         FillComboNamhoc(cmbNam_hoc)
+        ' A round above 0, given through the ShowDialog overload, preselects that period and shows
+        ' its description.
+        If mDot > 0 Then
+            cmbDot.Text = mDot
+            cmbHoc_ky.SelectedValue = mHoc_ky
+            cmbNam_hoc.SelectedValue = mNam_hoc
+            txtMo_ta_chi_tiet.Text = mMo_ta_chi_tiet
+        End If
         SetQuyenTruyCap(cmdAdd, Nothing, Nothing, Nothing)
         mLoader = True
         cmbHoc_ky_SelectedIndexChanged(Nothing, Nothing)

@@ -144,6 +144,25 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub TaoHocKyDangKy_SuaMoTa_OpenedForAPeriod_ShowsThatPeriodAndItsDescription()
+        Dim namHoc = (Date.Now.Year + 5) & "-" & (Date.Now.Year + 6)
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Mo_ta_chi_tiet) VALUES (2, N'" & namHoc & "', 3, N'Mô tả cũ')")
+        Dim shown As String = ""
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_TaoHocKyDangKy_SuaMoTa(), m As New Modal(Sub(f)
+                                                                                   Dim d = TryCast(f, lorlaVia_TaoHocKyDangKy_SuaMoTa)
+                                                                                   If d IsNot Nothing Then shown = String.Join("|", d.cmbDot.Text, d.cmbHoc_ky.Text, d.cmbNam_hoc.Text, d.txtMo_ta_chi_tiet.Text)
+                                                                               End Sub)
+                frm.ShowDialog(3, 2, namHoc, Date.Today, Date.Today, False, "Mô tả cũ")
+            End Using
+            Assert.Equal("3|2|" & namHoc & "|Mô tả cũ", shown)
+        Finally
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TaoHocKyDangKy_AnsweringNoToTheUpdateOfAnExistingPeriod_ReportsNoSuccessAndKeepsTheFormOpen()
         Dim namHoc = (Date.Now.Year + 6) & "-" & (Date.Now.Year + 7)
         Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & namHoc & "')")
