@@ -109,12 +109,9 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                             clsDM.Execute(SQL)
 
                             ' phần xóa, khi tạo lớp thì xóa bên bảng lớp trước
-                            If j = 0 Then
-                                ' Existing classes of the credit course are cleared only on the
-                                ' first row of this course, so the new classes are numbered from
-                                ' 1.
-                                SQL = "DELETE PLAN_LopTinChi_TC WHERE ID_mon_tc=" & ID_mon_tc
-                            End If
+                            ' Existing classes of this row's credit course (its campus's own)
+                            ' are cleared, so the new classes are numbered from 1.
+                            SQL = "DELETE PLAN_LopTinChi_TC WHERE ID_mon_tc=" & ID_mon_tc
                             clsDM.Execute(SQL)
 
                             Dim ss As String = ""

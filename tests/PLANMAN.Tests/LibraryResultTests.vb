@@ -411,6 +411,50 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
+    ' Its automatic class creation ("Tạo lớp tự động") makes each campus's classes in that campus's own credit subject; pressed
+    ' again, it makes them afresh, so each campus keeps one class.
+    <Fact>
+    Public Sub ThongKeHocLai_caiThien_MoLop_AutoCreationTwiceKeepsOneClassPerCampus()
+        Dim year = Date.Today.Year + 8
+        Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
+        Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Khoa_xep_TKB, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay) VALUES (1, N'" & year & "-" & (year + 1) & "', 1, 1, 1, 15, '" & year & "-09-01', '" & year & "-12-15')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ LR mở lớp')")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'LR-ML', " & idHe & ", 46, 0)")
+        Dim cs = {1, 2}.Select(Function(i) NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'LR-ML" & i & "', N'Cơ sở LR " & i & "')")).ToArray()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LR-ML', N'Môn LR mở lớp')")
+        For Each c In cs
+            Connect.Execute("INSERT INTO PLAN_ThongKe_HocLaiCaiThien_TheoCoSo (ID_ky_dang_ky, ID_co_so, ID_mon, So_tin_chi, Tong_so_sinhvien, So_lop_mo, Da_mo) VALUES (" & ky & ", " & c & ", " & idMon & ", 3, 20, 1, 0)")
+        Next
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKeHocLai_caiThien_MoLop(), answer As New Dialogs()
+                frm.Show()
+                frm.luDot.EditValue = ky
+                frm.cmbID_he.SelectedValue = idHe
+                frm.cmbTu_khoa.SelectedValue = 46
+                frm.cmbDen_khoa.SelectedValue = 46
+                frm.cmdView.PerformClick()
+                frm.txtSo_sv_lop_DuKien.Text = "30"
+                frm.cmdTaoLopTuDong.PerformClick()
+                frm.cmdTaoLopTuDong.PerformClick()
+                Assert.Equal(2, answer.Seen.Where(Function(s) s.Contains("Tạo xong")).Count())
+            End Using
+            Dim made = Connect.SelectTable("SELECT m.ID_co_so_dao_tao, l.Ten_lop_hp FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.ID_mon = " & idMon & " ORDER BY m.ID_co_so_dao_tao, l.ID_lop_tc")
+            Assert.Equal(cs.Select(Function(c) c & ":LR-ML-HL 1"), made.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_ThongKe_HocLaiCaiThien_TheoCoSo WHERE ID_ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so IN (" & String.Join(",", cs) & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & lop)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & idKh)
+        End Try
+    End Sub
+
     ' ---- 518 frmTimKiem: the columns of each search are filled: the busy lecturer's code and the busy room's building, the free
     ' room's capacity, building and type, the free class's level and faculty.
     <Fact>
