@@ -20,8 +20,7 @@ Public Class lorlaVia_DotXepTheoKy
  FROM PLAN_HocKyDangKy_TC a JOIN 
  PLAN_KeHoachNam b ON b.Nam_hoc = a.Nam_hoc 
  WHERE a.Hoc_ky = " & cmbHoc_ky.Text & " AND a.Nam_hoc = '" & cmbNam_hoc.Text.Replace("'", "''") & "'"
-                ' This asks for a five-minute cache expiry, so repeated loads may return rows up
-                ' to five minutes old.
+                ' The cache flag is False, so each load reads the rows afresh.
                 Dim dt As DataTable = Connect.SelectTable(strSQL, False, CacheConnect.CacheExpiryTime.FiveMinutes)
                 luDot.Properties.DataSource = dt
             Else
