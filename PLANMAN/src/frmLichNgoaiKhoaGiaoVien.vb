@@ -58,7 +58,7 @@ Public Class frmLichNgoaiKhoaGiaoVien
             Call Set_Style(fg)
             ' Publishes the chosen term and year to the shared globals after each reload.
             getGlobalHocKy = cmbHoc_ky.SelectedValue
-            getGlobalNamHoc = cmbNam_hoc.SelectedValue
+            getGlobalNamHoc = cmbNam_hoc.Text
         End If
     End Sub
     Private Sub cmdKeHoach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKeHoach.Click

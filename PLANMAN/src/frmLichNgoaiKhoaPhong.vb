@@ -58,7 +58,7 @@ Public Class frmLichNgoaiKhoaPhong
             FormatFlexgrid(dt)
             Set_Style(fg)
             getGlobalHocKy = CInt(cmbHoc_ky.SelectedValue)
-            getGlobalNamHoc = CStr(cmbNam_hoc.SelectedValue)
+            getGlobalNamHoc = cmbNam_hoc.Text
 
         End If
     End Sub

@@ -230,6 +230,40 @@ Public Class ScheduleScreenTests
         End Try
     End Sub
 
+    ' The year chosen on the room's (and the lecturer's) extracurricular calendar is the one the next screen's year list shows.
+    <Fact>
+    Public Sub LichNgoaiKhoaPhong_TheChosenYearIsShownByTheNextScreen()
+        Dim ids = TimetableGridTests.MakePlan(Date.Today.Year - 3)
+        Dim kept = {"gHocKy", "gNamHoc"}.Select(Function(n) GetType(mdlCommon).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)).ToList()
+        Dim old = kept.Select(Function(f) f.GetValue(Nothing)).ToList()
+        Dim nextYear = Function()
+                           Using frm As New frmKeHoachMonChuyenNganh()
+                               frm.Show()
+                               Return frm.cmbNamHoc.Text
+                           End Using
+                       End Function
+        Try
+            Assert.True(Program.SignIn("admin"))
+            kept(1).SetValue(Nothing, "")
+            Using frm As New frmLichNgoaiKhoaPhong()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbNam_hoc.SelectedValue = ids(0)
+            End Using
+            Assert.Equal(ids(5) & "-" & (ids(5) + 1), nextYear())
+            kept(1).SetValue(Nothing, "")
+            Using frm As New frmLichNgoaiKhoaGiaoVien()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedIndex = 0
+                frm.cmbNam_hoc.SelectedValue = ids(0)
+            End Using
+            Assert.Equal(ids(5) & "-" & (ids(5) + 1), nextYear())
+        Finally
+            kept(0).SetValue(Nothing, old(0)) : kept(1).SetValue(Nothing, old(1))
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
     ' A department with a subject of practice weeks but no placement yet has its row; the user places the class from the
     ' chosen week through the placement dialog, Save keeps the placement and the grid goes to Excel.
     <Fact>
