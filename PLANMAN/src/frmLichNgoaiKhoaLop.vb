@@ -58,7 +58,7 @@ Public Class frmLichNgoaiKhoaLop
             Me.Set_Style(fg)
             ' These values are kept in mdlCommon, which outlives this form.
             mdlCommon.getGlobalHocKy = CInt(cmbHoc_ky.SelectedValue)
-            mdlCommon.getGlobalNamHoc = CStr(cmbNam_hoc.SelectedValue)
+            mdlCommon.getGlobalNamHoc = cmbNam_hoc.Text
         End If
     End Sub
 

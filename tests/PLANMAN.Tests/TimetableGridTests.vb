@@ -82,6 +82,33 @@ Public Class TimetableGridTests
             DropPlan(ids)
         End Try
     End Sub
+
+    ' The year chosen on the class's extracurricular calendar is the one the next screen's year list shows.
+    <Fact>
+    Public Sub LichNgoaiKhoaLop_TheChosenYearIsShownByTheNextScreen()
+        Dim ids = MakePlan(Today.Year - 3)
+        Dim kept = {"gHocKy", "gNamHoc"}.Select(Function(n) GetType(mdlCommon).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)).ToList()
+        Dim old = kept.Select(Function(f) f.GetValue(Nothing)).ToList()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            kept(1).SetValue(Nothing, "")
+            Using frm As New frmLichNgoaiKhoaLop()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = ids(0)
+                frm.cmbID_he.SelectedValue = ids(3)
+                frm.cmbKhoa_hoc.SelectedValue = 2091
+                frm.cmbID_lop.SelectedValue = ids(4)
+            End Using
+            Using frm As New frmKeHoachMonChuyenNganh()
+                frm.Show()
+                Assert.Equal(ids(5) & "-" & (ids(5) + 1), frm.cmbNamHoc.Text)
+            End Using
+        Finally
+            kept(0).SetValue(Nothing, old(0)) : kept(1).SetValue(Nothing, old(1))
+            DropPlan(ids)
+        End Try
+    End Sub
     ' The page texts of a report: of the preview window a print button left open (which is closed), or of a modal one.
     Friend Shared Function ReportTexts(Optional f As Form = Nothing) As List(Of String)
         f = If(f, Application.OpenForms.OfType(Of DevExpress.XtraReports.UI.ReportPreviewForm)().Last())
