@@ -118,11 +118,17 @@ Public Class frmLichPhanBoMonHocLyThuyet
             Dim Params(1) As SqlParameter
             Params(0) = New SqlParameter("@Ky_dang_ky", _Ky_dang_ky)
             Params(1) = New SqlParameter("@Tuan_thu", _Tuan_thu)
-            ' Always queries all courses of the term, whatever course the form was opened with.
+            ' Queries all courses of the term; opened for one course, the filter keeps that course's
+            ' sections only, as its counts do.
             Dim DtB As DataTable = ESSConnect.Connect.SelectTableSP("PLAN_SuKiensTinChi_TC_ThongKe", Params, False, ESSConnect.CacheConnect.CacheExpiryTime.Static)
             Dim Dvw As DataView
             Dvw = DtB.DefaultView
             Dvw.RowFilter = "Thu=" + Thu.ToString + " AND Tiet >=" + Tu_tiet.ToString + " AND Tiet <=" + Den_tiet.ToString
+            If _ID_mon <> 0 Then
+                Dim Lops As DataTable = ESSConnect.Connect.SelectTable("SELECT ltc.ID_lop_tc FROM PLAN_LopTinChi_TC ltc JOIN PLAN_MonTinChi_TC mtc ON mtc.ID_mon_tc = ltc.ID_mon_tc WHERE mtc.ID_mon = @ID_mon AND mtc.Ky_dang_ky = @Ky_dang_ky",
+                                                                       {New SqlParameter("@ID_mon", _ID_mon), New SqlParameter("@Ky_dang_ky", _Ky_dang_ky)})
+                Dvw.RowFilter += " AND ID_lop_tc IN (0" + String.Concat(Lops.Rows.Cast(Of DataRow)().Select(Function(r) "," + r("ID_lop_tc").ToString())) + ")"
+            End If
             Dvw.Sort = "Ten_mon"
             DtB = Dvw.ToTable()
             DtB.Columns.Add("Tiet_hoc", GetType(String))

@@ -284,6 +284,34 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
+    ' Opened for one subject, the spread counts that subject's sections, and the list under a focused count shows those
+    ' sections, not another subject's of the same day and periods.
+    <Fact>
+    Public Sub LichPhanBoMonHocLyThuyet_OpenedForOneSubject_ListsThatSubjectsSectionsUnderTheFocusedCount()
+        Dim ids = TimetableGridTests.MakePlan(2092)
+        Dim tc = MakeCreditClass(ids)
+        Dim mon2 = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-PB2', N'Môn phân bổ khác')")
+        Dim mtc2 = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (" & tc(0) & ", " & mon2 & ", N'TKB-PB2')")
+        Dim ltc2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop, isThuc_hanh, ID_lop_lt) VALUES (" & mtc2 & ", N'TKB-PB2.1', N'" & ids(4) & "', 1, 0, 0, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & ltc2 & ", 1, 0, 3, 1, 2)")
+        Try
+            Using frm As New frmLichPhanBoMonHocLyThuyet("Lý thuyết", tc(1), tc(0), 1)
+                frm.Show()
+                Assert.Equal("1", CStr(CType(frm.GridControl1.DataSource, DataTable).Rows(0)("Thu_1")))
+                frm.GridView1.FocusedRowHandle = 0
+                frm.GridView1.FocusedColumn = frm.GridView1.Columns("Thu_1")
+                Assert.Equal({"TKB-TC.1"}, CType(frm.grcChiTiet.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Ten_lop_hp"))))
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ltc2)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & ltc2)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & mtc2)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon2)
+            DropCreditClass(tc)
+            TimetableGridTests.DropPlan(ids)
+        End Try
+    End Sub
+
     ' A second class of tc's period in tc's room on day thu, periods 1-3, weeks w1-w2 (dates d1-d2); returns its subject of
     ' the period and class.
     Private Shared Function AddClassInTheRoom(ids As Integer(), tc As Integer(), thu As Integer, w1 As Integer, w2 As Integer, d1 As String, d2 As String) As Integer()
