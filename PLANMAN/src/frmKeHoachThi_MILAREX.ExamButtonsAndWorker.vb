@@ -57,7 +57,7 @@ Partial Public Class frmKeHoachThi_MILAREX
                     _source.Rows(i).Item("Tong_tiet") = _source.Rows(i).Item("Ly_thuyet")
                 End If
                 If _source.Rows(i)("Thuc_hanh").ToString <> "" Then
-                    _source.Rows(i).Item("Tong_tiet") += _source.Rows(i).Item("Thuc_hanh")
+                    _source.Rows(i).Item("Tong_tiet") = Val(_source.Rows(i).Item("Tong_tiet").ToString) + _source.Rows(i).Item("Thuc_hanh")
                 End If
             Next
             ' Starting with "1=1" lets every condition be added with " And", whichever ones are
@@ -271,7 +271,7 @@ Partial Public Class frmKeHoachThi_MILAREX
                     _source.Rows(i).Item("Tong_tiet") = _source.Rows(i).Item("Ly_thuyet")
                 End If
                 If _source.Rows(i)("Thuc_hanh").ToString <> "" Then
-                    _source.Rows(i).Item("Tong_tiet") += _source.Rows(i).Item("Thuc_hanh")
+                    _source.Rows(i).Item("Tong_tiet") = Val(_source.Rows(i).Item("Tong_tiet").ToString) + _source.Rows(i).Item("Thuc_hanh")
 
                 End If
             Next
