@@ -70,8 +70,9 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
     End Sub
     Private Sub DocThamSoHeThong()
         Dim clsTS As New ThamSoHeThong_Bussines
-        ' Read once per form load. These are the defaults copied into the student limit boxes
-        ' whenever a course row gets focus. A non-numeric parameter throws here, during Load.
+        ' Read once per form load. The student limits are the defaults copied into the student
+        ' limit boxes whenever a course row gets focus, and the fee of one credit is stored with
+        ' each new credit subject. A non-numeric parameter throws here, during Load.
         mSo_sv_min = CInt(clsTS.Doc_tham_so("So_sv_min"))
         mSo_sv_max = CInt(clsTS.Doc_tham_so("So_sv_max"))
         mSo_tien_tin_chi = CInt(clsTS.Doc_tham_so("So_tien_tin_chi"))
@@ -398,7 +399,7 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                 Dim ID_mon_tc As Integer = 0
                 LopTinChi.Ky_dang_ky = mclsMonTC.Ky_dang_ky
                 LopTinChi.Ky_hieu_lop_tc = txtTen_lop_tin_chi.Text
-                LopTinChi.So_tien = txtHe_so.Text
+                LopTinChi.So_tien = mSo_tien_tin_chi
                 LopTinChi.ID_mon = mID_mon
                 LopTinChi.So_hoc_trinh = CDbl(mSo_hoc_trinh)
                 LopTinChi.He_so = CDbl(txtHe_so.Text)
