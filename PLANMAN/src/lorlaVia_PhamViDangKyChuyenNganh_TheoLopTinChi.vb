@@ -63,10 +63,14 @@ Public Class lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi
                     If optHocPhanDungKy.checked = True Then
                         dvhocPhan = clsMonTC.HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach(mKy_dang_ky, TreeViewChuyenNganh1.ID_he, TreeViewChuyenNganh1.Khoa_hoc, mKy_thu, TreeViewChuyenNganh1.ID_dt).DefaultView
                         dvHocPhanChon = clsMonTC.HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach_DaPhanBo(mKy_dang_ky, TreeViewChuyenNganh1.ID_he, TreeViewChuyenNganh1.Khoa_hoc, mKy_thu, TreeViewChuyenNganh1.ID_dt).DefaultView
+                    Else
+                        ' 0 in place of mKy_thu means the lists are not limited to one term.
+                        dvhocPhan = clsMonTC.HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach(mKy_dang_ky, TreeViewChuyenNganh1.ID_he, TreeViewChuyenNganh1.Khoa_hoc, 0, TreeViewChuyenNganh1.ID_dt).DefaultView
+                        dvHocPhanChon = clsMonTC.HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach_DaPhanBo(mKy_dang_ky, TreeViewChuyenNganh1.ID_he, TreeViewChuyenNganh1.Khoa_hoc, 0, TreeViewChuyenNganh1.ID_dt).DefaultView
                     End If
                 Else
-                    dvhocPhan = clsMonTC.HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach(mKy_dang_ky, TreeViewChuyenNganh1.ID_he, TreeViewChuyenNganh1.Khoa_hoc, mKy_thu, TreeViewChuyenNganh1.ID_dt).DefaultView
-                    dvHocPhanChon = clsMonTC.HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach_DaPhanBo(mKy_dang_ky, TreeViewChuyenNganh1.ID_he, TreeViewChuyenNganh1.Khoa_hoc, mKy_thu, TreeViewChuyenNganh1.ID_dt).DefaultView
+                    dvhocPhan = clsMonTC.HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach(mKy_dang_ky, TreeViewChuyenNganh1.ID_he, TreeViewChuyenNganh1.Khoa_hoc, If(optHocPhanDungKy.Checked, mKy_thu, 0), TreeViewChuyenNganh1.ID_dt).DefaultView
+                    dvHocPhanChon = clsMonTC.HienThi_ESStkbPhamViDangKy_ChuyenNganh_DanhSach_DaPhanBo(mKy_dang_ky, TreeViewChuyenNganh1.ID_he, TreeViewChuyenNganh1.Khoa_hoc, If(optHocPhanDungKy.Checked, mKy_thu, 0), TreeViewChuyenNganh1.ID_dt).DefaultView
                 End If
                 Dim i As Integer
                 Dim sSQL As String

@@ -299,6 +299,40 @@ Public Class CreditClassScreenTests
         End Try
     End Sub
 
+    ' (dialog lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi) with "only the subjects of the term" unticked, the upper list
+    ' shows the credit class that the programme has in no term (the class, with a student, is in its first term), whether
+    ' "hide the classes given out" is ticked or not.
+    <Fact>
+    Public Sub DistributingByMajor_WithoutTheTermOnlyTick_ListsTheClassesOfEveryTerm()
+        Dim dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (Ghi_chu) VALUES (N'CTĐT KG')")
+        Dim listed As New List(Of String)
+        Try
+            Run305(Sub(f)
+                       Dim d = TryCast(f, lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi)
+                       If d Is Nothing Then Return
+                       d.optHocPhanDungKy.Checked = False
+                       For Each hide In {False, True}
+                           d.optAn_LopDaPhan.Checked = hide
+                           d.TreeViewChuyenNganh1.trvLop.SelectedNode = d.TreeViewChuyenNganh1.trvLop.Nodes(0)
+                           d.TreeViewChuyenNganh1.FocusANode("KG-Lớp")
+                           Dim v = CType(d.grvHocPhan.DataSource, DataView)
+                           listed.Add(hide & ": " & If(v Is Nothing, "", String.Join(",", v.Cast(Of DataRowView)().Select(Function(r) CStr(r("Ky_hieu"))))))
+                       Next
+                   End Sub,
+                   Sub(frm, k, answer)
+                       Dim y = Date.Today.Year + 3
+                       Connect.Execute("UPDATE PLAN_ChuongTrinhDaoTao SET ID_chuyen_nganh = " & k("cn") & ", Khoa_hoc = " & y & " WHERE ID_dt = " & dt)
+                       Connect.Execute("UPDATE STU_Lop SET ID_dt = " & dt & ", Nien_khoa = N'" & y & "-" & (y + 4) & "' WHERE ID_lop = " & k("lop"))
+                       Connect.Execute("INSERT INTO STU_DanhSach (ID_sv, ID_lop, Trang_thai) VALUES (N'KG-SV1', " & k("lop") & ", 0)")
+                       frm.cmdTheo_CN.PerformClick()
+                       Assert.Equal({"False: KG-M1", "True: KG-M1"}, listed)
+                   End Sub)
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_sv = N'KG-SV1'")
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
+        End Try
+    End Sub
+
     ' The plan's three timetable views (by room, by lecturer, by credit class) open in the main window on the term's session.
     <Fact>
     Public Sub TimetableViews_ShowTheTermsSession()
