@@ -547,7 +547,9 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoLop
             If dv.Count > 0 Then
                 Dim ID_mon_tc As Integer = grvHocPhanTC.GetFocusedDataRow("ID_mon_tc")
                 If Not mclsMonTC.KiemTra_MonTinChi_TenUpdate(ID_mon_tc, mclsMonTC.Ky_dang_ky, txtTen_lop_tin_chi.Text) Then
-                    Dim LopTinChi As New ESSMonTinChi
+                    ' The update writes every column of the subject, so it starts from the subject as
+                    ' the term holds it; its period, subject, credits and fee are written back unchanged.
+                    Dim LopTinChi As ESSMonTinChi = Enumerable.Range(0, mclsMonTC.Count).Select(Function(i) mclsMonTC.Item(i)).First(Function(m) m.ID_mon_tc = ID_mon_tc)
                     LopTinChi.Ky_hieu_lop_tc = txtTen_lop_tin_chi.Text
 
                     LopTinChi.He_so = CDbl(txtHe_so.Text)

@@ -228,6 +228,34 @@ Public Class DialogJoinTests
         End Try
     End Sub
 
+    ' The credit subject dialog opened for editing (its caller passes the subject's row and scope): saving a new name and
+    ' coefficient keeps the subject's period, subject, credits and fee.
+    <Fact>
+    Public Sub CreditSubjectEdit_KeepsThePeriodSubjectCreditsAndFee()
+        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (96, N'Ca TC 1'), (97, N'Ca TC 2')")
+        Try
+            CreditClassScreenTests.Run(Sub(f)
+                                           Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_TaoLop)
+                                           If d Is Nothing Then Return
+                                           d.grvHocPhanTC.FocusedRowHandle = 0
+                                           d.txtTen_lop_tin_chi.Text = "TC-M sửa"
+                                           d.txtHe_so.Text = "2"
+                                           d.cmdSaveUpdate.PerformClick()
+                                       End Sub,
+                                       Sub(frm, k)
+                                           Dim mon = "SELECT * FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & k("montc")
+                                           Connect.Execute("UPDATE PLAN_MonTinChi_TC SET He_so = 1, So_tien = 450000 WHERE ID_mon_tc = " & k("montc"))
+                                           Using d As New lorlaVia_LopHocPhanTinChi_TaoLop()
+                                               d.ShowDialog(Connect.SelectTable(mon), True, New MonTinChi_Bussines(k("ky")), Connect.SelectTable("SELECT * FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & k("montc")))
+                                           End Using
+                                           Dim r = Connect.SelectTable(mon).Rows(0)
+                                           Assert.Equal({"TC-M sửa", "2", CStr(k("ky")), CStr(k("mon")), "3", "450000"}, {"Ky_hieu_lop_tc", "He_so", "Ky_dang_ky", "ID_mon", "So_tin_chi", "So_tien"}.Select(Function(c) CStr(r(c))))
+                                       End Sub)
+        Finally
+            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca IN (96, 97)")
+        End Try
+    End Sub
+
     ' 619 subject list: "Thiết lập ràng buộc" offers the programme's subjects with the focused one chosen and stores the
     ' constraint for the programme; "Thiết lập nhóm tự chọn" opens the programme's shared elective groups and saves one.
     <Fact>
