@@ -187,47 +187,6 @@ Public Class DialogJoinTests
         End Try
     End Sub
 
-    ' 302 subject list, "Thêm học phần tín chỉ": the new credit subject takes the fee of one credit set in the system
-    ' parameters (So_tien_tin_chi), not its coefficient (2).
-    <Fact>
-    Public Sub CreditPlan_NewSubjectTakesTheCreditFeeOfTheParameters()
-        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC-F', N'TC Môn học phí')")
-        Dim dt As Integer = 0
-        Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (96, N'Ca TC 1'), (97, N'Ca TC 2')")
-        Connect.Execute("UPDATE dmThamSoHeThong SET Gia_tri = N'450000' WHERE ID_tham_so = N'So_tien_tin_chi' AND ID_ph = 13")
-        Try
-            CreditClassScreenTests.Run(Sub(f)
-                                           Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_TaoLop)
-                                           If d Is Nothing Then Return
-                                           d.cmbID_he.SelectedValue = CInt(Connect.ExecuteScalar("SELECT ID_he FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt))
-                                           d.cmbKhoa_hoc.SelectedValue = 2099
-                                           d.cmbKy_thu.SelectedIndex = 0
-                                           d.grvHocPhanTC.FocusedRowHandle = 0
-                                           d.grvHocPhanTC.SelectRow(0)
-                                           d.txtSo_lop_tc.Text = "1"
-                                           d.txtSo_nhom.Text = "0"
-                                           d.cmdAdd.PerformClick()
-                                       End Sub,
-                                       Sub(frm, k)
-                                           dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, Khoa_hoc) VALUES (" & k("he") & ", 2099)")
-                                           Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh, Ly_thuyet, Thuc_hanh, He_so) VALUES (" & dt & ", " & mon & ", 1, 2, 30, 0, 2)")
-                                           frm.Them_HocPhan.PerformClick()
-                                           Dim id = CInt(Connect.ExecuteScalar("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & k("ky") & " AND ID_mon = " & mon))
-                                           Assert.Equal(450000.0, CDbl(Connect.ExecuteScalar("SELECT So_tien FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & id)))
-                                           Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & id & ")")
-                                           Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & id)
-                                           Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & id)
-                                           Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & id)
-                                       End Sub)
-        Finally
-            Connect.Execute("UPDATE dmThamSoHeThong SET Gia_tri = N'0' WHERE ID_tham_so = N'So_tien_tin_chi' AND ID_ph = 13")
-            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & dt)
-            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
-            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
-            Connect.Execute("DELETE FROM dmCaHoc WHERE Ca IN (96, 97)")
-        End Try
-    End Sub
-
     ' The credit subject dialog opened for editing (its caller passes the subject's row and scope): saving a new name and
     ' coefficient keeps the subject's period, subject, credits and fee.
     <Fact>
@@ -371,12 +330,14 @@ Public Class DialogJoinTests
         End Try
     End Sub
 
-    ' 302 subject list, "Thêm học phần tín chỉ": 90 students over 3 practice groups give each group a maximum of 30.
+    ' 302 subject list, "Thêm học phần tín chỉ": 90 students over 3 practice groups give each group a maximum of 30, and the
+    ' new credit subject takes the fee of one credit set in the system parameters (So_tien_tin_chi), not its coefficient.
     <Fact>
     Public Sub CreditPlan_NewSubjectsGroupsShareTheMaximumEvenly()
         Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TC-G', N'TC Môn chia nhóm')")
         Dim dt As Integer = 0
         Connect.Execute("INSERT INTO dmCaHoc (Ca, Ten_ca) VALUES (96, N'Ca TC 1'), (97, N'Ca TC 2')")
+        Connect.Execute("UPDATE dmThamSoHeThong SET Gia_tri = N'450000' WHERE ID_tham_so = N'So_tien_tin_chi' AND ID_ph = 13")
         Try
             CreditClassScreenTests.Run(Sub(f)
                                            Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_TaoLop)
@@ -398,12 +359,14 @@ Public Class DialogJoinTests
                                            Dim id = CInt(Connect.ExecuteScalar("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky = " & k("ky") & " AND ID_mon = " & mon))
                                            Dim groups = Connect.SelectTable("SELECT So_sv_max FROM PLAN_LopTinChi_TC WHERE ID_lop_lt <> 0 AND ID_mon_tc = " & id)
                                            Assert.Equal({"30", "30", "30"}, groups.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+                                           Assert.Equal(450000.0, CDbl(Connect.ExecuteScalar("SELECT So_tien FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & id)))
                                            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & id & ")")
                                            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & id)
                                            Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & id)
                                            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & id)
                                        End Sub)
         Finally
+            Connect.Execute("UPDATE dmThamSoHeThong SET Gia_tri = N'0' WHERE ID_tham_so = N'So_tien_tin_chi' AND ID_ph = 13")
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & dt)
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
