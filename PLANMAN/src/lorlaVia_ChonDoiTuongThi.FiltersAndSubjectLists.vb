@@ -34,7 +34,7 @@ Partial Public Class lorlaVia_ChonDoiTuongThi
                 Dim rows As DataRow() = dtChon.Select("ID_lop_tc = " & dv(i)("ID_lop_tc"))
                 If rows.Length > 0 Then
                     ' The result is written into the bound row's Pham_vi column only; the
-                    ' function call is cached for five minutes.
+                    ' function is called afresh for each row (the cache flag is False).
                     dv(i)("Pham_vi") = Connect.SelectTable("SELECT dbo.getTenLopHanhChinhByLopTinChi(" & dv(i)("ID_lop_tc") & ")", False, CacheConnect.CacheExpiryTime.FiveMinutes).Rows(0)(0)
                 End If
             Next
