@@ -137,8 +137,12 @@ Public Class lorlaVia_ToChucThiChonPhong
             cls = New Scheduling_TC_Bussines
 
             Dim mID_lop As Integer = 0
-            mID_lop = TrvLop_ChuanHoa1.ID_lop_list
-            If cmbID_mon.Text.ToString = "" Then
+            ' The exam is one class's. A node of several classes gives a comma list and a programme
+            ' or intake node gives "0"; neither is a class, so the save stops here.
+            If Not Integer.TryParse(TrvLop_ChuanHoa1.ID_lop_list, mID_lop) OrElse mID_lop <= 0 Then
+                Thongbao("Bạn hãy chọn Lớp cần Tổ chức thi !", MsgBoxStyle.Information, "Thông báo !", ContentAlignment.MiddleCenter)
+                Exit Sub
+            ElseIf cmbID_mon.Text.ToString = "" Then
                 Thongbao("Bạn hãy chọn Môn học cần Tổ chức thi !", MsgBoxStyle.Information, "Thông báo !", ContentAlignment.MiddleCenter)
                 Exit Sub
             ElseIf cmbDot_thi.Text.ToString = "" Then

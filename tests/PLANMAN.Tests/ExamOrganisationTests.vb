@@ -613,4 +613,46 @@ Public Class ExamOrganisationTests
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
         End Try
     End Sub
+
+    ' A class exam saved with the major's node chosen (two classes) asks for a class and keeps no exam.
+    <Fact>
+    Public Sub ToChucThiChonPhong_MajorNodeOfTwoClasses_AsksForAClass_AndKeepsNoExam()
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TCT06', N'Môn thi hai lớp')")
+        Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ thi hai lớp')")
+        Dim idKhoa = NewId("INSERT INTO dmKhoa (Ten_khoa) VALUES (N'Khoa thi hai lớp')")
+        Dim idCn = NewId("INSERT INTO dmChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (N'Chuyên ngành thi hai lớp', 0)")
+        Connect.Execute("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt, Khoa_hoc, Nien_khoa, Ra_truong) VALUES (N'TCT-HL1', " & idHe & ", " & idKhoa & ", " & idCn & ", 9908, 45, N'" & NamHoc & "', 0), (N'TCT-HL2', " & idHe & ", " & idKhoa & ", " & idCn & ", 9908, 45, N'" & NamHoc & "', 0)")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu) VALUES (9908, " & idMon & ", 1)")
+        Dim idPhong = NewId("INSERT INTO dmPhongHoc (So_phong, Suc_chua) VALUES (N'TCT-202', 40)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ToChucThiChonPhong(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbNam_hoc.SelectedValue = Year
+                Dim he = frm.TrvLop_ChuanHoa1.trvLop.Nodes.Cast(Of TreeNode)().First(Function(n) CInt(n.Tag) = idHe)
+                frm.TrvLop_ChuanHoa1.trvLop.SelectedNode = he.Nodes(0).Nodes(0)
+                frm.cmbID_mon.SelectedValue = idMon
+                frm.cmbDot_thi.SelectedItem = "2"
+                frm.cmbLan_thi.SelectedItem = "1"
+                frm.cmbCap_tiet.SelectedItem = "3"
+                frm.dtpNgay_thi.Value = New Date(Year, 6, 10)
+                frm.dtpNgay_thi.Checked = True
+                CType(frm.grcPhong_thi.DataSource, DataView).Cast(Of DataRowView)().First(Function(r) CInt(r("ID_phong")) = idPhong)("Chon") = True
+                frm.btnSave.PerformClick()
+                Assert.Contains(answer.Seen, Function(s) s.Contains("chọn Lớp"))
+            End Using
+            Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM MARK_ToChucThi_NienChe WHERE ID_mon = " & idMon)))
+        Finally
+            Connect.Execute("DELETE FROM Mark_ToChucThiChiTiet_NienChe WHERE ID_thi IN (SELECT ID_thi FROM MARK_ToChucThi_NienChe WHERE ID_mon = " & idMon & ")")
+            Connect.Execute("DELETE FROM MARK_ToChucThi_NienChe WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmPhongHoc WHERE ID_phong = " & idPhong)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9908")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & idCn)
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & idKhoa)
+            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+        End Try
+    End Sub
 End Class
