@@ -115,7 +115,7 @@ Partial Public Class lorlaVia_XepLichThiTheoDot
                     Dim drMon() = dtMonThi.Select(String.Format("ID_mon = {0} AND Group = {1} AND ID_thanh_phan_thi = {2}", dr("ID_mons"), dr("Group"), dr("ID_thanh_phan_thi")))
                     ' A minutes value is used only when exactly one batch row matches. None or
                     ' several matches fall through to the time-code calculation.
-                    If drMon.Length = 1 And IsNumeric(drMon(0)("So_phut_thi").ToString) Then
+                    If drMon.Length = 1 AndAlso IsNumeric(drMon(0)("So_phut_thi").ToString) Then
                         phutThi = CInt(drMon(0)("So_phut_thi").ToString)
                     End If
                     ' When the batch gives no usable minutes, the length is taken from the start

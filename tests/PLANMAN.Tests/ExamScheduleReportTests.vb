@@ -158,6 +158,15 @@ Public Class ExamScheduleReportTests
                      End Sub)
     End Sub
 
+    ' A room whose subject, group and component have no subject row in the round takes its minutes from the time codes.
+    <Fact>
+    Public Sub BienBanXacNhanCoiThi_RoomWithoutItsRoundSubjectRow_TakesTheMinutesFromTheTimeCodes()
+        WithSchedule("PRITELIX", Sub(frm, d)
+                                     Connect.Execute("DELETE FROM TCT_DotThi_Mon WHERE ID_dot_thi = " & d("TCT_DotThi"))
+                                     Assert.Equal(2, Press(frm.btnBienBanXacNhanCoiThi).Where(Function(x) x = "1.5").Count())
+                                 End Sub)
+    End Sub
+
     <Fact>
     Public Sub InLichThiTheoTuan_PrintsTheWeek()
         WithSchedule("", Sub(frm, d) Assert.Contains("Tuần 16 (15 - 21/12/" & Year & ")", Press(frm.btnInLichThiTheoTuan)))
