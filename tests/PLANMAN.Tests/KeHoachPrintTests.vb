@@ -75,6 +75,41 @@ Public Class KeHoachPrintTests
         End Try
     End Sub
 
+    ' A term of three weeks: the school timetable report heads and fills only those weeks.
+    <Fact>
+    Public Sub XuatTKB_PrintsATermOfFewerThanTwentyWeeks()
+        Const namHoc As String = "2075-2076"
+        Dim plan = NewTerm(namHoc, 3)
+        Dim idLop = NewId("INSERT INTO STU_Lop (Ten_lop, Khoa_hoc, Ra_truong) VALUES (N'TKB-LOP3', 75, 0)")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'TKB-M3', N'Môn học kỳ ngắn')")
+        Dim idKhMon = NewId("INSERT INTO PLAN_KeHoachMon (ID_lop, ID_mon, Hoc_ky, Nam_hoc, Ly_thuyet, Thuc_hanh, STT_mon) VALUES (" & idLop & ", " & idMon & ", 1, N'" & namHoc & "', 15, 0, 1)")
+        Connect.Execute("INSERT INTO PLAN_KehoachMonChiTiet (ID_kh_mon, ID_kh_tuan, So_tiet) VALUES (" & idKhMon & ", " & plan(3) & ", 6)")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), texts As List(Of String)
+            Using frm As New frmKeHoachMonChiTiet_Xuat_TKB(),
+                  answer = PlanTests.OnModal(seen, Sub(d)
+                                                       If Not TypeOf d Is frmKeHoachMonChiTietOpen Then Return
+                                                       CType(d, frmKeHoachMonChiTietOpen).luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                       CType(d, frmKeHoachMonChiTietOpen).cmdOpen.PerformClick()
+                                                   End Sub)
+                frm.Show()
+                frm.cmdOpen.PerformClick()
+                frm.rptBaocao_TKB.PerformClick()
+                texts = PlanTests.PreviewTexts()
+            End Using
+            Assert.Equal(1, seen.Count)
+            Assert.Equal({"Tuần 1", "Tuần 2", "Tuần 3"}, texts.Where(Function(t) t.StartsWith("Tuần ") AndAlso t.Length > 5))
+            Assert.Contains("6", texts.SkipWhile(Function(t) t <> "Môn học kỳ ngắn"))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KehoachMonChiTiet WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & idKhMon)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop)
+            PlanTests.DeleteTermPlan(namHoc)
+        End Try
+    End Sub
+
     ' The department progress prints of the subject-plan screen, for the chosen credit period and the ticked department:
     ' the department's subjects with their classes, lecturer and weekly periods.
     <Fact>
