@@ -35,8 +35,9 @@ Public Class rptPlan_TKB_Tuan_DuCacCa_GiangVien
         N3.DataBindings.Add("Text", Me.DataSource, "N03")
         N4.DataBindings.Add("Text", Me.DataSource, "N04")
 
-        N44.DataBindings.Add("Text", Me.DataSource, "N44")
-        N45.DataBindings.Add("Text", Me.DataSource, "N45")
+        ' Monday's evening cells read N05 and N06, since N44 is Friday's 10-12 block (cell N20).
+        N44.DataBindings.Add("Text", Me.DataSource, "N05")
+        N45.DataBindings.Add("Text", Me.DataSource, "N06")
 
         N5.DataBindings.Add("Text", Me.DataSource, "N11")
         N6.DataBindings.Add("Text", Me.DataSource, "N12")
