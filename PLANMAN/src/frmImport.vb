@@ -14,6 +14,7 @@ Public Class frmImport
             Me.Cursor = Cursors.WaitCursor
             xlsFileName = dlgOpenFile.FileName
             workbook.LoadFromFile(xlsFileName)
+            dt = New DataTable
             cmbChonFile.Items.Clear()
             For i As Int32 = 0 To workbook.Worksheets.Count - 1
                 cmbChonFile.Items.Add(workbook.Worksheets.Item(i).Name)

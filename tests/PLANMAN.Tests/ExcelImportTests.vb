@@ -3,7 +3,8 @@ Imports ESSConnect
 Imports OfficeOpenXml
 Imports PLANMAN
 
-' frmImportMonHoc: a workbook of subjects is read and synchronised into dmMonHoc.
+' frmImportMonHoc: a workbook of subjects is read and synchronised into dmMonHoc; frmImport: the sheet that the screens'
+' imports read.
 <Collection("Program")>
 Public Class ExcelImportTests
     <Fact>
@@ -40,6 +41,36 @@ Public Class ExcelImportTests
         Finally
             Connect.Execute("DELETE FROM dmMonHoc WHERE Ky_hieu LIKE N'IM-%'")
             IO.File.Delete(file)
+        End Try
+    End Sub
+
+    ' A sheet picked from one workbook is not imported once another workbook is opened and no sheet of it is picked.
+    <Fact>
+    Public Sub Import_AnotherFileOpened_DropsTheSheetOfTheFirst()
+        Dim files = {"A", "B"}.Select(Function(n) IO.Path.Combine(IO.Path.GetTempPath(), "import" & n & "_" & Guid.NewGuid().ToString("N") & ".xlsx")).ToArray()
+        For Each file In files
+            Using pkg As New ExcelPackage()
+                Dim ws = pkg.Workbook.Worksheets.Add("SV")
+                ws.Cells(1, 1).Value = "Ma_sv" : ws.Cells(2, 1).Value = IO.Path.GetFileName(file)
+                pkg.SaveAs(New IO.FileInfo(file))
+            End Using
+        Next
+        Try
+            Using frm As New frmImport(), answer As New Dialogs() With {.FileName = files(0)}
+                frm.Show()
+                frm.btnImport.PerformClick()
+                frm.cmbChonFile.SelectedIndex = 0
+                Assert.Equal(1, frm.dt.Rows.Count)
+                answer.FileName = files(1)
+                frm.btnImport.PerformClick()
+                frm.btnDong_bo.PerformClick()
+                Assert.True(CBool(frm.Tag))
+                Assert.Equal(0, frm.dt.Rows.Count)
+            End Using
+        Finally
+            For Each file In files
+                IO.File.Delete(file)
+            Next
         End Try
     End Sub
 End Class
