@@ -167,7 +167,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
 
         ' The list starts with "0" so it is never empty, e.g. classes 12 and 15 passing gives
         ' "0,12,15". When no class passes, the argument is just "0", the same value the show-all
-        ' branch sends.
+        ' branch sends, so then its rows are cleared below.
         Dim lstLopFilter As String = "0"
         For i = 0 To dataViewFilterLopHanhChinh.Count - 1
             lstLopFilter = lstLopFilter & "," & dataViewFilterLopHanhChinh(i)("ID_lop").ToString
@@ -178,6 +178,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChiVALLALIN
             dtSouce = bllTKB.LoadThoiKhoaBieu_SortByMon("0")
         Else
             dtSouce = bllTKB.LoadThoiKhoaBieu_SortByMon(lstLopFilter)
+            If dataViewFilterLopHanhChinh.Count = 0 Then dtSouce.Clear()
         End If
 
         Dim sum As Integer = bllTKB.listSuKien.Count
