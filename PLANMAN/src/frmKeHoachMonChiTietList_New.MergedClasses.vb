@@ -346,6 +346,8 @@ WHERE c.Hoc_ky = " & mHoc_ky & " AND c.Nam_hoc = '" & Replace(mNam_hoc, "'", "''
                     Dim lopLops As List(Of String) = dr("ID_lops").ToString.Split(",").ToList
                     '-----------
                     Connect.Execute(String.Format("DELETE Plan_LopGhepChiTiet WHERE ID_lop_ghep = {0} AND ID_kh_mon = {1}", idlopghep, idKHM))
+                    ' 0 is the value for "not merged", as when the whole merged class is dissolved.
+                    Connect.Execute("UPDATE PLAN_KeHoachMon SET ID_lop_ghep = 0 WHERE ID_kh_mon = @ID_kh_mon", New SqlClient.SqlParameter("@ID_kh_mon", idKHM))
                     '------------
                     For i As Integer = lopMons.Count - 1 To 0 Step -1
                         If lopMons(i) = idKHM Then

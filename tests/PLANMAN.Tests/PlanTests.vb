@@ -454,6 +454,7 @@ Public Class PlanTests
                 focus(kms(2))
                 frm.btnXoaLopKhoiLopGhep.PerformClick()
                 Assert.Equal(lops(0) & "," & lops(1) & "|" & kms(0) & "," & kms(1), Connect.ExecuteScalar(ghep))
+                Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT ID_lop_ghep FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & kms(2))))
                 focus(kms(0))
                 frm.btnXoaGhepLop.PerformClick()
             End Using
