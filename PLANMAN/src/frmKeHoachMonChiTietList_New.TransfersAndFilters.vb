@@ -307,11 +307,12 @@ Partial Public Class frmKeHoachMonChiTietList_New
                         End Try
 
                         Try
-                            ' The marks update filters by curriculum, not by class, so the first
-                            ' class on a given ID_dt moves every mark of that curriculum, and
-                            ' later classes sharing it find nothing left to move.
+                            ' The marks update filters by curriculum and by the students of this
+                            ' class, so classes sharing the curriculum but not selected keep
+                            ' their marks on the old subject, as their plans do.
                             Connect.Execute(" UPDATE a SET a.ID_mon = " & id_mon_moi & " " & _
-                            " FROM MARK_Diem_TC a WHERE ID_dt = " & id_dt & " And ID_mon = " & id_mon_cu)
+                            " FROM MARK_Diem_TC a WHERE ID_dt = " & id_dt & " And ID_mon = " & id_mon_cu & _
+                            " AND a.ID_sv IN (SELECT ID_sv FROM STU_DanhSach WHERE ID_lop = @ID_lop)", New SqlClient.SqlParameter("@ID_lop", id_lop))
                         Catch ex As Exception
                             dr("Trang_thai") = "Lỗi quá trình chuyển điểm: " & ex.Message
                             Continue For
