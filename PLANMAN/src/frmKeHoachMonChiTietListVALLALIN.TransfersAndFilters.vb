@@ -281,13 +281,13 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
 
                         'Chuyển đổi điểm của môn cũ sang môn mới
                         Try
-                            ' Grades are matched by curriculum (ID_dt), not by class. The first
-                            ' selected class on a given curriculum moves the grades of every class
-                            ' that shares it, and later classes on that curriculum find nothing
-                            ' left to move.
+                            ' Grades are matched by curriculum (ID_dt) and by the students of this
+                            ' class, so classes sharing the curriculum but not selected keep their
+                            ' grades on the old subject, as their plans do.
                             Connect.Execute(" UPDATE a SET a.ID_mon = " & ID_mon_new & " " _
                             & " FROM MARK_Diem_TC a" _
                             & " WHERE ID_dt = " & ID_dt & " And ID_mon = " & ID_mon_old _
+                            & " AND a.ID_sv IN (SELECT ID_sv FROM STU_DanhSach WHERE ID_lop = @ID_lop)", New SqlClient.SqlParameter("@ID_lop", ID_lop) _
                             )
                         Catch ex As Exception
                             _row("Trang_thai") = "Lỗi quá trình chuyển điểm: " & ex.Message

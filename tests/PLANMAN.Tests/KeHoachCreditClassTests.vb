@@ -603,6 +603,53 @@ Public Class KeHoachCreditClassTests
         End Try
     End Sub
 
+    ' The same swap on the school's other version of the screen (frmKeHoachMonChiTietListVALLALIN): the unticked class
+    ' on the curriculum keeps its students' marks on the old subject.
+    <Fact>
+    Public Sub KeHoachMonChiTietVALLALIN_SwapsTheTickedClassesSubject_LeavingAnUntickedClassesMarks()
+        Const namHoc As String = "2212-2213"
+        Dim p = NewPlan(namHoc, "SWV")
+        Dim idLop2 = NewId("INSERT INTO STU_Lop (Ten_lop, ID_dt, Khoa_hoc, So_sv, Ra_truong, ID_co_so_dt, ID_he, ID_chuyen_nganh) VALUES (N'SWV-LOP2', " & p(6) & ", 90, 40, 0, " & p(7) & ", " & p(8) & ", " & p(9) & ")")
+        Dim idMoi = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'SWV-M2', N'Môn SWV mới', 2)")
+        Connect.Execute("INSERT INTO STU_DanhSach (ID_lop, ID_sv) VALUES (" & p(1) & ", N'SWV-SV1'), (" & idLop2 & ", N'SWV-SV2')")
+        Connect.Execute("INSERT INTO MARK_Diem_TC (ID_dt, ID_mon, ID_sv) VALUES (" & p(6) & ", " & p(2) & ", N'SWV-SV1'), (" & p(6) & ", " & p(2) & ", N'SWV-SV2')")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "SWV-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Dim seen As New List(Of String), codes As New Queue(Of String)({"SWV-M", "SWV-M2"})
+            Using frm As New frmKeHoachMonChiTietListVALLALIN(),
+                  modals = Answer(seen, Function(d)
+                                            If TypeOf d Is frmKeHoachMonChiTietOpenVALLALIN Then
+                                                CType(d, frmKeHoachMonChiTietOpenVALLALIN).luHocKyNamHoc.EditValue = "1;" & namHoc
+                                                CType(d, frmKeHoachMonChiTietOpenVALLALIN).cmdOpen.PerformClick()
+                                            ElseIf TypeOf d Is lorlaVia_LuaChonLopHanhChinh Then
+                                                Dim v = CType(d, lorlaVia_LuaChonLopHanhChinh).grvDanhSach
+                                                v.SetRowCellValue(Enumerable.Range(0, v.RowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop")) = p(1)), "Chon", True)
+                                                CType(d, lorlaVia_LuaChonLopHanhChinh).btnLuu.PerformClick()
+                                            ElseIf d.Controls.OfType(Of TextBox)().Any() Then
+                                                d.Controls.OfType(Of TextBox)().First().Text = codes.Dequeue()
+                                                d.AcceptButton.PerformClick()
+                                            Else
+                                                Return SaveAs(d, file)
+                                            End If
+                                            Return True
+                                        End Function)
+                frm.Show()
+                frm.cmdOpen.PerformClick()
+                frm.luDot.EditValue = p(0)
+                frm.btnChuyenMonHocCacLopHanhChinh.PerformClick()
+            End Using
+            Assert.Equal({"SWV-SV1|" & idMoi, "SWV-SV2|" & p(2)}, Connect.SelectTable("SELECT ID_sv, ID_mon FROM MARK_Diem_TC WHERE ID_sv IN (N'SWV-SV1', N'SWV-SV2') ORDER BY ID_sv").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+        Finally
+            IO.File.Delete(file)
+            Connect.Execute("DELETE FROM MARK_Diem_TC WHERE ID_sv IN (N'SWV-SV1', N'SWV-SV2')")
+            Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop IN (" & p(1) & ", " & idLop2 & ")")
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & idLop2)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMoi)
+            DeletePlan(namHoc, p)
+        End Try
+    End Sub
+
     ' A part moved up in the code rule's list goes just above the part that was above it, whatever STT the stored parts
     ' carry (here 1005-1007, as parts deleted before them leave).
     <Fact>
