@@ -143,7 +143,7 @@ Partial Public Class frmKeHoachThi_MILAREX
                     ' form is taken from the first class only.
                     Dim SV_lops As Integer = 0
                     For i As Integer = 0 To tbl.Rows.Count - 1
-                        SV_lops += tbl.Rows(i)("So_sv_lop")
+                        If tbl.Rows(i)("So_sv_lop").ToString <> "" Then SV_lops += tbl.Rows(i)("So_sv_lop")
                     Next
                     If tbl.Rows.Count > 0 Then
                         If tbl.Rows(0)("ID_hinh_thuc").ToString.Trim <> "" Then frm.cmbHinhThuc.SelectedValue = tbl.Rows(0)("ID_hinh_thuc")
