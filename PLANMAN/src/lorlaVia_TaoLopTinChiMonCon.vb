@@ -121,7 +121,7 @@ Public Class lorlaVia_TaoLopTinChiMonCon
                             ESSConnect.Connect.Execute("IF NOT EXISTS(SELECT * FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & idMonTC & ") BEGIN " &
                                     "    INSERT INTO PLAN_PhamViDangKy_TC(ID_mon_tc, ID_he,ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh) " &
                                     "    SELECT " & idMonTC & " AS ID_mon_tc, ID_he,ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh FROM PLAN_PhamViDangKy_TC " &
-                                    "    WHERE ID_mon_tc = " & dtDanhSachLop.Rows(0).Item("ID_mon_tc").ToString & "END")
+                                    "    WHERE ID_mon_tc = " & dtDanhSachLop.Rows(0).Item("ID_mon_tc").ToString & " END")
                         Catch ex As Exception
                         End Try
                     End If
