@@ -145,7 +145,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                                 Else
                                     sk.So_tiet = 0
                                 End If
-                                sk.Loai_tiet = ESS.EnumNConst_TC.eLOAI_TIET.LT
+                                sk.Loai_tiet = If(sender Is Add_CapTiet_LT, ESS.EnumNConst_TC.eLOAI_TIET.LT, ESS.EnumNConst_TC.eLOAI_TIET.eCO_TC)
                                 sk.Da_xep_lich = True
                                 sk.Tu_ngay = myView_TH(i).Item("Tu_ngay")
                                 sk.Den_ngay = myView_TH(i).Item("Den_ngay")

@@ -58,6 +58,7 @@ Public Class CreditClassScreenTests
                 frm.grvLopTinChiTH_List.SetRowCellValue(0, "Chon", 1)
                 frm.Add_CapTiet_TH.PerformClick()
                 Assert.Equal(3, Count("PLAN_SukiensTinChi_TC WHERE Thu = 3 AND ID_phong = " & k("phong") & " AND ID_lop_tc = " & k("A1")))
+                Assert.Equal(2, Count("PLAN_SukiensTinChi_TC WHERE Loai_tiet = " & CInt(ESS.EnumNConst_TC.eLOAI_TIET.eCO_TC) & " AND ID_lop_tc = " & k("A1")))
             End Sub)
     End Sub
 
