@@ -230,10 +230,6 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 ' Periods are 1-based in the grid and zero-based for the plan: period 6 becomes 5.
                 Tu_tiet = db(lRowHandle).Item("Tu_tiet") - 1
 
-                If Ca = 0 Then So_tiet_ca_TC = 5
-                If Ca = 1 Then So_tiet_ca_TC = 10
-                If Ca = 2 Then So_tiet_ca_TC = 15
-
                 ' A chosen shift forces a fixed five-period block (1-5, 6-10 or 11-15) over
                 ' whatever was typed. The local Tu_tiet was taken before this reset, while
                 ' Den_tiet is read back from the row after it.
@@ -340,12 +336,6 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 Thu = -1
             End If
 
-            ' The limit is set from the row's CaID before Ca is recomputed from the start period
-            ' below.
-            If Ca = 0 Then So_tiet_ca_TC = 5
-            If Ca = 1 Then So_tiet_ca_TC = 10
-            If Ca = 2 Then So_tiet_ca_TC = 15
-
             If db(lRowHandle).Item("Tu_tiet").ToString <> "" Then
                 Tu_tiet = db(lRowHandle).Item("Tu_tiet") - 1
                 If Tu_tiet >= 0 Then
@@ -372,7 +362,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 ' the new Den_tiet and nothing is saved.
                 If (Ca = 0 AndAlso Tu_tiet + db(lRowHandle).Item("So_tiet") > So_tiet_ca_TC) Or
                     (Ca = 1 AndAlso Tu_tiet + db(lRowHandle).Item("So_tiet") > (So_tiet_ca_TC * 2)) Or
-                    (Ca = 3 AndAlso Tu_tiet + db(lRowHandle).Item("So_tiet") > (So_tiet_ca_TC * 3)) Then
+                    (Ca = 2 AndAlso Tu_tiet + db(lRowHandle).Item("So_tiet") > (So_tiet_ca_TC * 3)) Then
                     mdlMsg.Thongbao("Lưu ý: Không được xếp tiết học của ca học này sang tiết học của ca học khác.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     Exit Sub
                 End If

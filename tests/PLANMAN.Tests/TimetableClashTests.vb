@@ -106,6 +106,30 @@ Public Class TimetableClashTests
         End Try
     End Sub
 
+    ' A practice session of the third shift (periods 11-13) moved to start at period 14 would run to period 16, past the
+    ' shift: it is refused and the session stays where it was.
+    <Fact>
+    Public Sub PracticeSessionRunningPastTheThirdShift_IsRefused()
+        Dim k = MakePeriod()
+        Try
+            Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Tiet = 10, Ca_hoc = 2 WHERE ID = " & k("skA1"))
+            Using frm = OpenPeriod()
+                frm.grvLopTinChiLT_List.FocusedRowHandle = 0
+                frm.grvLopTinChiLT_List.SelectRow(0)
+                Dim v = frm.grvLopTinChiTH_List
+                v.FocusedRowHandle = 0
+                v.FocusedColumn = frm.colTu_tiet1
+                Using answer As New Dialogs("OK")
+                    v.SetRowCellValue(0, frm.colTu_tiet1, 14)
+                    Assert.Contains(answer.Seen, Function(s) s.Contains("sang tiết học của ca học khác"))
+                End Using
+            End Using
+            Assert.Equal(10, CInt(Connect.ExecuteScalar("SELECT Tiet FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1"))))
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DeletingTheFocusedLectureClass_RemovesItWithItsSessions()
         Dim k = MakePeriod()
