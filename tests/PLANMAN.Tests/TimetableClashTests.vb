@@ -107,9 +107,9 @@ Public Class TimetableClashTests
     End Sub
 
     ' A practice session of the third shift (periods 11-13) moved to start at period 14 would run to period 16, past the
-    ' shift: it is refused and the session stays where it was.
+    ' shift: it is refused and the session stays where it was; moved to start at period 13 it is saved, in that shift.
     <Fact>
-    Public Sub PracticeSessionRunningPastTheThirdShift_IsRefused()
+    Public Sub PracticeSessionRunningPastTheThirdShift_IsRefused_OneWithinItIsSavedInThatShift()
         Dim k = MakePeriod()
         Try
             Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Tiet = 10, Ca_hoc = 2 WHERE ID = " & k("skA1"))
@@ -122,9 +122,11 @@ Public Class TimetableClashTests
                 Using answer As New Dialogs("OK")
                     v.SetRowCellValue(0, frm.colTu_tiet1, 14)
                     Assert.Contains(answer.Seen, Function(s) s.Contains("sang tiết học của ca học khác"))
+                    Assert.Equal(10, CInt(Connect.ExecuteScalar("SELECT Tiet FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1"))))
+                    v.SetRowCellValue(0, frm.colTu_tiet1, 13)
                 End Using
             End Using
-            Assert.Equal(10, CInt(Connect.ExecuteScalar("SELECT Tiet FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1"))))
+            Assert.Equal("12 3 2", String.Join(" ", Connect.SelectTable("SELECT Tiet, So_tiet, Ca_hoc FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1")).Rows(0).ItemArray))
         Finally
             Remove(k)
         End Try
