@@ -230,6 +230,10 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 ' Periods are 1-based in the grid and zero-based for the plan: period 6 becomes 5.
                 Tu_tiet = db(lRowHandle).Item("Tu_tiet") - 1
 
+                If Ca = 0 Then So_tiet_ca_TC = 5
+                If Ca = 1 Then So_tiet_ca_TC = 10
+                If Ca = 2 Then So_tiet_ca_TC = 15
+
                 ' A chosen shift forces a fixed five-period block (1-5, 6-10 or 11-15) over
                 ' whatever was typed. The local Tu_tiet was taken before this reset, while
                 ' Den_tiet is read back from the row after it.
@@ -335,6 +339,12 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
             Else
                 Thu = -1
             End If
+
+            ' The limit is set from the row's CaID before Ca is recomputed from the start period
+            ' below.
+            If Ca = 0 Then So_tiet_ca_TC = 5
+            If Ca = 1 Then So_tiet_ca_TC = 10
+            If Ca = 2 Then So_tiet_ca_TC = 15
 
             If db(lRowHandle).Item("Tu_tiet").ToString <> "" Then
                 Tu_tiet = db(lRowHandle).Item("Tu_tiet") - 1

@@ -106,13 +106,12 @@ Public Class TimetableClashTests
         End Try
     End Sub
 
-    ' A practice session of the third shift (periods 11-13) moved to start at period 14 would run to period 16, past the
-    ' shift: it is refused and the session stays where it was; moved to start at period 13 it is saved, in that shift.
+    ' A practice session of the first shift (periods 1-3) moved to start at period 14 would run to period 16, past the third
+    ' shift: it is refused and the session stays where it was; moved to start at period 13 it is saved, in the third shift.
     <Fact>
     Public Sub PracticeSessionRunningPastTheThirdShift_IsRefused_OneWithinItIsSavedInThatShift()
         Dim k = MakePeriod()
         Try
-            Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET Tiet = 10, Ca_hoc = 2 WHERE ID = " & k("skA1"))
             Using frm = OpenPeriod()
                 frm.grvLopTinChiLT_List.FocusedRowHandle = 0
                 frm.grvLopTinChiLT_List.SelectRow(0)
@@ -122,7 +121,7 @@ Public Class TimetableClashTests
                 Using answer As New Dialogs("OK")
                     v.SetRowCellValue(0, frm.colTu_tiet1, 14)
                     Assert.Contains(answer.Seen, Function(s) s.Contains("sang tiết học của ca học khác"))
-                    Assert.Equal(10, CInt(Connect.ExecuteScalar("SELECT Tiet FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1"))))
+                    Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT Tiet FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1"))))
                     v.SetRowCellValue(0, frm.colTu_tiet1, 13)
                 End Using
             End Using
