@@ -203,7 +203,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         Dim lRowHandle As Integer
         Dim isSetChuNhat As Boolean = False
 
-        Dim ID_ca_hoc As Integer, ID_buoi_hoc As Integer
+        Dim ID_ca_hoc As Integer = -1, ID_buoi_hoc As Integer
 
         ' Only edits from the third visible column onward reach the schedule; the leading columns
         ' are not sent to the timetable.
@@ -322,7 +322,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         Dim lRowHandle As Integer
         Dim isSetChuNhat As Boolean = False
 
-        Dim ID_ca_hoc As Integer
+        Dim ID_ca_hoc As Integer = -1
         ' Here the focused column decides, not e.Column. Only edits from the fourth visible column
         ' onward reach the schedule.
         If grvLopTinChiTH_List.FocusedRowHandle >= 0 AndAlso grvLopTinChiTH_List.FocusedColumn.VisibleIndex >= 3 Then
@@ -372,7 +372,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 ' the new Den_tiet and nothing is saved.
                 If (Ca = 0 AndAlso Tu_tiet + db(lRowHandle).Item("So_tiet") > So_tiet_ca_TC) Or
                     (Ca = 1 AndAlso Tu_tiet + db(lRowHandle).Item("So_tiet") > (So_tiet_ca_TC * 2)) Or
-                    (Ca = 3 AndAlso Tu_tiet + db(lRowHandle).Item("So_tiet") > (So_tiet_ca_TC * 3)) Then
+                    (Ca = 2 AndAlso Tu_tiet + db(lRowHandle).Item("So_tiet") > (So_tiet_ca_TC * 3)) Then
                     mdlMsg.Thongbao("Lưu ý: Không được xếp tiết học của ca học này sang tiết học của ca học khác.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     Exit Sub
                 End If

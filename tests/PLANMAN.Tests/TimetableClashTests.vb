@@ -106,6 +106,31 @@ Public Class TimetableClashTests
         End Try
     End Sub
 
+    ' A practice session of the first shift (periods 1-3) moved to start at period 14 would run to period 16, past the third
+    ' shift: it is refused and the session stays where it was; moved to start at period 13 it is saved, in the third shift.
+    <Fact>
+    Public Sub PracticeSessionRunningPastTheThirdShift_IsRefused_OneWithinItIsSavedInThatShift()
+        Dim k = MakePeriod()
+        Try
+            Using frm = OpenPeriod()
+                frm.grvLopTinChiLT_List.FocusedRowHandle = 0
+                frm.grvLopTinChiLT_List.SelectRow(0)
+                Dim v = frm.grvLopTinChiTH_List
+                v.FocusedRowHandle = 0
+                v.FocusedColumn = frm.colTu_tiet1
+                Using answer As New Dialogs("OK")
+                    v.SetRowCellValue(0, frm.colTu_tiet1, 14)
+                    Assert.Contains(answer.Seen, Function(s) s.Contains("sang tiết học của ca học khác"))
+                    Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT Tiet FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1"))))
+                    v.SetRowCellValue(0, frm.colTu_tiet1, 13)
+                End Using
+            End Using
+            Assert.Equal("12 3 2", String.Join(" ", Connect.SelectTable("SELECT Tiet, So_tiet, Ca_hoc FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1")).Rows(0).ItemArray))
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DeletingTheFocusedLectureClass_RemovesItWithItsSessions()
         Dim k = MakePeriod()
