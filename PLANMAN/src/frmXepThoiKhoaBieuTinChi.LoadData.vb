@@ -149,7 +149,8 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
         Dim dvLopHanhChinh As DataView = dtLopHanhChinh.Copy().DefaultView
         dvLopHanhChinh.RowFilter = strFilter
         ' Starting with "0" means the IN list is never empty. For example, if classes 12 and
-        ' 15 pass the filter the list is "0,12,15", and if none pass it is "0".
+        ' 15 pass the filter the list is "0,12,15", and if none pass it is "0", which loads every
+        ' class, so then the rows are cleared below.
         Dim DanhSachLop = "0"
         'Lấy điều kiện lớp trong dtlop
         For i = 0 To dvLopHanhChinh.Count - 1
@@ -161,6 +162,7 @@ Partial Public Class frmXepThoiKhoaBieuTinChi
             dtSouce = bllTKB.LoadThoiKhoaBieu_SortByMon("0")
         Else
             dtSouce = bllTKB.LoadThoiKhoaBieu_SortByMon(DanhSachLop)
+            If dvLopHanhChinh.Count = 0 Then dtSouce.Clear()
         End If
         Dim tong = bllTKB.listSuKien.Count
         Dim xep = bllTKB.listSuKien.Where(Function(x) x.isXep).Count
