@@ -62,7 +62,8 @@ Public Class TimetableScreenTests
             TimetableGridTests.DropPlan(ids)
         End Try
     End Sub
-    ' A system chosen that has no class lists no credit class (not every class of the period).
+    ' A system chosen that has no class lists no credit class (not every class of the period), on the 203 screen and on the
+    ' credit timetable list that the teaching plan opens.
     <Fact>
     Public Sub XepThoiKhoaBieuTinChi_ListsNoCreditClass_WhenTheChosenSystemHasNoClass()
         Dim ids = TimetableGridTests.MakePlan(2030)
@@ -81,20 +82,6 @@ Public Class TimetableScreenTests
                 Assert.Equal(0, frm.bgrvDanhSach.RowCount)
                 Assert.Empty(answer.Seen)
             End Using
-        Finally
-            Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & he)
-            DropCreditClass(tc)
-            TimetableGridTests.DropPlan(ids)
-        End Try
-    End Sub
-    ' The same on the credit timetable list that the teaching plan opens.
-    <Fact>
-    Public Sub XepThoiKhoaBieuTinChiList_ListsNoCreditClass_WhenTheChosenSystemHasNoClass()
-        Dim ids = TimetableGridTests.MakePlan(2030)
-        Dim tc = MakeCreditClass(ids)
-        Dim he = NewId("INSERT INTO dmHe (Ma_he, Ten_he) VALUES (N'TKB3', N'Hệ không lớp 3')")
-        Try
-            Assert.True(Program.SignIn("admin"))
             Using frm As New frmXepThoiKhoaBieuTinChi(), answer As New TimetableGridTests.Modals()
                 frm.Show()
                 frm.cmbNamHoc.SelectedValue = 2030
