@@ -203,7 +203,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         Dim lRowHandle As Integer
         Dim isSetChuNhat As Boolean = False
 
-        Dim ID_ca_hoc As Integer = -1, ID_buoi_hoc As Integer
+        Dim ID_ca_hoc As Integer, ID_buoi_hoc As Integer
 
         ' Only edits from the third visible column onward reach the schedule; the leading columns
         ' are not sent to the timetable.
@@ -322,7 +322,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         Dim lRowHandle As Integer
         Dim isSetChuNhat As Boolean = False
 
-        Dim ID_ca_hoc As Integer = -1
+        Dim ID_ca_hoc As Integer
         ' Here the focused column decides, not e.Column. Only edits from the fourth visible column
         ' onward reach the schedule.
         If grvLopTinChiTH_List.FocusedRowHandle >= 0 AndAlso grvLopTinChiTH_List.FocusedColumn.VisibleIndex >= 3 Then

@@ -161,10 +161,10 @@ Namespace ESS.Bussines
             Return 0
         End Function
 
-        ' Places / changes session idx_sk and writes it.
+        ' Places / changes session idx_sk and writes it. An ID_ca_hoc above 0 is stored as its shift; 0 (none) keeps Ca.
         Public Sub UpdateTKB(idx_sk As Integer, Ca As Integer, Thu As Integer, Tu_tiet As Integer, Den_tiet As Integer, ID_phong As Object, ID_cb As Object, Tu_ngay As Date, Den_ngay As Date, Optional ID_ca_hoc As Integer = -1)
             Dim s = ds_sukiens.Items(idx_sk)
-            s.Thu = Thu : s.Tiet = Tu_tiet : s.So_tiet = Math.Max(Den_tiet - Tu_tiet + 1, 1) : s.Ca_hoc = If(ID_ca_hoc >= 0, ID_ca_hoc, Ca)
+            s.Thu = Thu : s.Tiet = Tu_tiet : s.So_tiet = Math.Max(Den_tiet - Tu_tiet + 1, 1) : s.Ca_hoc = If(ID_ca_hoc > 0, ID_ca_hoc, Ca)
             s.ID_phong = N(ID_phong) : s.ID_cb = If(Str(ID_cb) = "0", "", Str(ID_cb))
             If Tu_ngay <> Date.MinValue Then s.Tu_ngay = Tu_ngay
             If Den_ngay <> Date.MinValue Then s.Den_ngay = Den_ngay
