@@ -117,6 +117,8 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                             Dim ss As String = ""
                             Dim us As String = ""
                             Dim arrCv() As Object = dt.Select("ID_co_so = " & arrRW(j)("ID_co_so") & " AND ID_mon = " & arrRW(j)("ID_mon"))
+                            us = GetList(arrCv, "ID_dt")
+                            ss = GetList(arrCv, "ID_lop")
 
                             For k As Integer = 0 To Sl_lop_mo - 1
                                 DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription("Tạo lớp: " & arrRW(j)("Ten_mon") & ": " & k & "/" & Sl_lop_mo)

@@ -163,6 +163,8 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                                 ID_dts = ""
                                 ID_lops = ""
                                 Dim arr() As DataRow = dt.Select("ID_co_so = " & oRow!ID_co_so & " And ID_mon = " & oRow!ID_mon)
+                                ID_dts = GetList(arr, "ID_dt")
+                                ID_lops = GetList(arr, "ID_lop")
 
                                 ' Example: 3 classes, prefix "K1" and symbol "ABC" give "K1ABC-HL
                                 ' 1" to "K1ABC-HL 3". The progress text shows 0/3 to 2/3.
@@ -173,7 +175,7 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                                     ' A non-numeric expected class size makes CInt throw here,
                                     ' outside the inner Try. That ends the whole run through the
                                     ' outer handler. Each class gets a minimum of 6 students and
-                                    ' empty ID_dts and ID_lops.
+                                    ' the programmes and classes of the subject's statistics rows.
                                     SQL = "INSERT INTO PLAN_LopTinChi_TC(ID_mon_tc,STT_LOP,So_sv_min,So_sv_max,Ten_lop_hp, Tu_ngay, Den_ngay, Tu_tuan, Den_tuan, ID_dts, ID_lops ) " &
                               "VALUES (" & ID_mon_tc & "," & i + 1 & ",6," & CInt(txtSo_sv_lop_DuKien.Text) & ",N'" & Ten_lop_hp.Replace("'", "''") & "','" & CDate(dtDot.Rows(0)!Tu_ngay).ToString("yyyy-MM-dd") & "', '" & CDate(dtDot.Rows(0)!Den_ngay).ToString("yyyy-MM-dd") & "', " & dtDot.Rows(0)!Tu_tuan & ", " & dtDot.Rows(0)!Den_tuan & ", '" & ID_dts & "', '" & ID_lops & "') SELECT @@IDENTITY "
                                     ' A failure for one class is shown and the loop continues with

@@ -124,8 +124,8 @@ Partial Public Class lorlaVia_ThongKeHocLai_caiThien_MoLop
                             clsDM.Execute(SQL)
                             Dim Xa_hoi As String = ""
                             Dim ID_sv_tmps As Object() = tbThongKe.Select("ID_co_so = " & r("ID_co_so") & " AND ID_mon = " & r("ID_mon"))
-                            Dim EN As String = ""
-                            Dim ID_dts As String = ""
+                            Dim EN As String = GetList(ID_sv_tmps, "ID_lop")
+                            Dim ID_dts As String = GetList(ID_sv_tmps, "ID_dt")
                             For ii As Integer = 0 To So_lop_can_mo - 1
                                 SplashScreenManager.Default.SetWaitFormDescription("Tạo lớp: " & r("Ten_mon") & ": " & ii & "/" & So_lop_can_mo)
                                 ' Example: prefix "K", course symbol "ABC", ii = 0 gives "KABC-HL

@@ -411,17 +411,19 @@ Public Class LibraryResultTests
         End Try
     End Sub
 
-    ' Its automatic class creation ("Tạo lớp tự động") makes each campus's classes in that campus's own credit subject; pressed
-    ' again, it makes them afresh, so each campus keeps one class.
+    ' Its automatic class creation ("Tạo lớp tự động") makes each campus's classes in that campus's own credit subject, for the
+    ' programmes and classes of the subject's retake students; pressed again, it makes them afresh, so each campus keeps one class.
     <Fact>
     Public Sub ThongKeHocLai_caiThien_MoLop_AutoCreationTwiceKeepsOneClassPerCampus()
         Dim year = Date.Today.Year + 8
         Dim idKh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'" & year & "-" & (year + 1) & "')")
         Dim ky = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Khoa_xep_TKB, Tu_tuan, Den_tuan, Tu_ngay, Den_ngay) VALUES (1, N'" & year & "-" & (year + 1) & "', 1, 1, 1, 15, '" & year & "-09-01', '" & year & "-12-15')")
         Dim idHe = NewId("INSERT INTO dmHe (Ten_he) VALUES (N'Hệ LR mở lớp')")
-        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, Khoa_hoc, Ra_truong) VALUES (N'LR-ML', " & idHe & ", 46, 0)")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_dt, Khoa_hoc, Ra_truong) VALUES (N'LR-ML', " & idHe & ", 9941, 46, 0)")
         Dim cs = {1, 2}.Select(Function(i) NewId("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'LR-ML" & i & "', N'Cơ sở LR " & i & "')")).ToArray()
-        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'LR-ML', N'Môn LR mở lớp')")
+        Dim idBm = NewId("INSERT INTO dmBoMon (Bo_mon) VALUES (N'Bộ môn LR mở lớp')")
+        Dim idMon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'LR-ML', N'Môn LR mở lớp', " & idBm & ")")
+        Connect.Execute("INSERT INTO PLAN_ThongKe_HocLaiCaiThien_TheoCoSo_Sub (ID_ky_dang_ky, ID_lop, ID_mon) VALUES (" & ky & ", " & lop & ", " & idMon & ")")
         For Each c In cs
             Connect.Execute("INSERT INTO PLAN_ThongKe_HocLaiCaiThien_TheoCoSo (ID_ky_dang_ky, ID_co_so, ID_mon, So_tin_chi, Tong_so_sinhvien, So_lop_mo, Da_mo) VALUES (" & ky & ", " & c & ", " & idMon & ", 3, 20, 1, 0)")
         Next
@@ -439,14 +441,16 @@ Public Class LibraryResultTests
                 frm.cmdTaoLopTuDong.PerformClick()
                 Assert.Equal(2, answer.Seen.Where(Function(s) s.Contains("Tạo xong")).Count())
             End Using
-            Dim made = Connect.SelectTable("SELECT m.ID_co_so_dao_tao, l.Ten_lop_hp FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.ID_mon = " & idMon & " ORDER BY m.ID_co_so_dao_tao, l.ID_lop_tc")
-            Assert.Equal(cs.Select(Function(c) c & ":LR-ML-HL 1"), made.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)))
+            Dim made = Connect.SelectTable("SELECT m.ID_co_so_dao_tao, l.Ten_lop_hp, l.ID_dts, l.ID_lops FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE m.ID_mon = " & idMon & " ORDER BY m.ID_co_so_dao_tao, l.ID_lop_tc")
+            Assert.Equal(cs.Select(Function(c) c & ":LR-ML-HL 1:0,9941:0," & lop), made.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)))
         Finally
             Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & ")")
             Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc IN (SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon & ")")
             Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM PLAN_ThongKe_HocLaiCaiThien_TheoCoSo_Sub WHERE ID_ky_dang_ky = " & ky)
             Connect.Execute("DELETE FROM PLAN_ThongKe_HocLaiCaiThien_TheoCoSo WHERE ID_ky_dang_ky = " & ky)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & idMon)
+            Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
             Connect.Execute("DELETE FROM dmCoSoDaoTao WHERE ID_co_so IN (" & String.Join(",", cs) & ")")
             Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & lop)
             Connect.Execute("DELETE FROM dmHe WHERE ID_he = " & idHe)
