@@ -15,9 +15,9 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
             End If
             If Loader = True Then
                 Dim dbInterface = New ESS.Bussines.ThongKeSoLieuDuBao_Bussines
-                mdtThongKe = dbInterface.ThongKeSoLieuDuBao_DangKySom(cmbID_he.SelectedValue, cmbTu_khoa.Text, cmbDen_khoa.Text, cmbID_chuyen_nganh.SelectedValue)
+                mdtThongKe = dbInterface.ThongKeSoLieuDuBao_DangKySom(cmbID_he.SelectedValue, cmbTu_khoa.Text, cmbDen_khoa.Text, cmbID_chuyen_nganh.SelectedValue, cmbDot_dang_ky.SelectedValue)
 
-                Dim mdtThongKe_ChiTiet As DataTable = dbInterface.ThongKeSoLieuDuBao_DangKySom_ChiTiet(cmbID_he.SelectedValue, cmbTu_khoa.Text, cmbDen_khoa.Text, cmbID_chuyen_nganh.SelectedValue)
+                Dim mdtThongKe_ChiTiet As DataTable = dbInterface.ThongKeSoLieuDuBao_DangKySom_ChiTiet(cmbID_he.SelectedValue, cmbTu_khoa.Text, cmbDen_khoa.Text, cmbID_chuyen_nganh.SelectedValue, cmbDot_dang_ky.SelectedValue)
                 Dim dvKhoaHoc As DataView = dbInterface.ThongKeSoLieuDuBao_DangKySom_KhoaHoc(cmbID_he.SelectedValue, cmbTu_khoa.Text, cmbDen_khoa.Text, cmbID_chuyen_nganh.SelectedValue).DefaultView
 
                 Dim i As Integer

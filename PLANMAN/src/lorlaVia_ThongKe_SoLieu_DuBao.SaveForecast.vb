@@ -41,7 +41,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
                 Thongbao("Cập nhật thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub cmdPhanLop_TheoDot_ThongKe_Click(sender As Object, e As EventArgs) Handles cmdPhanLop_TheoDot_ThongKe.Click

@@ -499,6 +499,45 @@ Public Class StatisticsTests
         End Try
     End Sub
 
+    ' 510's early-registration count ("Thống kê đăng ký sớm") counts only the registrations of the round chosen, not those of
+    ' another open round; saving ("Chốt số liệu") these figures, which lack the forecast columns, tells the user it failed.
+    <Fact>
+    Public Sub ThongKe_SoLieu_DuBao_EarlyRegistrationCountsTheChosenRound_AndAFailedSaveIsShown()
+        Dim ids = NewRegistrations()
+        Connect.Execute("UPDATE STU_Lop SET Lop_chuyen_nganh = 1 WHERE ID_lop = " & ids(4))
+        Dim ky2 = NewId("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay, Chon_dang_ky) VALUES (1, N'" & NamHoc & "', 2, '" & Year & "-08-21', '" & Year & "-08-30', 1)")
+        Connect.Execute("UPDATE PLAN_HocKyDangKy_TC SET Chon_dang_ky = 1 WHERE Ky_dang_ky = " & ids(0))
+        Dim monTc2 = NewId("INSERT INTO PLAN_MonTinChi_TC (ID_mon, Ky_dang_ky, So_tin_chi) VALUES (" & ids(1) & ", " & ky2 & ", 3)")
+        Dim lopTc2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, Huy_lop, ID_lop_lt) VALUES (" & monTc2 & ", N'TK-HP2', 0, 0)")
+        Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky, Ly_do, Ngay_dang_ky) VALUES (N'TK2', " & lopTc2 & ", 0, N'', GETDATE())")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New lorlaVia_ThongKe_SoLieu_DuBao(), answer As New Dialogs()
+                frm.Show()
+                frm.cmbID_he.SelectedIndex = -1
+                frm.cmbID_he.SelectedValue = ids(6)
+                frm.cmbNam_hoc.SelectedValue = Year
+                frm.cmbHoc_ky.SelectedValue = 2
+                frm.cmbHoc_ky.SelectedValue = 1
+                frm.cmbDot_dang_ky.SelectedValue = ids(0)
+                frm.cmbTu_khoa.SelectedValue = 45
+                frm.cmbDen_khoa.SelectedValue = 45
+                frm.cmdThongKe_DangKy_som.PerformClick()
+                Dim row = CType(frm.fg.DataSource, DataView).Cast(Of DataRowView)().Single()
+                Assert.Equal({"TK01", "1"}, {row("Ky_hieu"), row("Tong_so").ToString()})
+                Assert.Empty(answer.Seen)
+                frm.cmdChotSoLieu.PerformClick()
+                Assert.NotEmpty(answer.Seen)
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & lopTc2)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & lopTc2)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & monTc2)
+            Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky2)
+            DeleteRegistrations(ids)
+        End Try
+    End Sub
+
     ' (dialog lorlaVia_MucDoTrungPhong, from 514's chart button) the share of a subject's retake students whose class has a
     ' session at each period, counting only sessions inside the weeks picked: 12 of 40 in weeks 1-5 is 30 %.
     <Fact>

@@ -104,16 +104,33 @@ Namespace ESS.Bussines
                 "GROUP BY m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi" & If(byKhoa, ", c.Khoa_hoc", "") & " ORDER BY dm.Ten_mon", ps)
         End Function
 
-        Public Function ThongKeSoLieuDuBao_DangKySom(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, ID_chuyen_nganh As Object) As DataTable
-            Return DangKySom(Ps(ID_he, Tu_khoa, Den_khoa, ID_chuyen_nganh), False)
+        ' The early-registration screen's figures: one row per registered student of the intakes, intake and subject, in the chosen
+        ' registration period (Ky_dang_ky) or, with none chosen, in the periods with Chon_dang_ky = 1.
+        Private Shared Function DangKySomDs(ps() As SqlParameter, Ky_dang_ky As Object) As DataTable
+            Return Q("SELECT DISTINCT c.ID_he, c.Khoa_hoc, m.ID_mon, dm.Ky_hieu, dm.Ten_mon, m.So_tin_chi AS So_hoc_trinh, d.ID_sv " &
+                "FROM STU_DanhSachLopTinChi d JOIN PLAN_LopTinChi_TC l ON l.ID_lop_tc = d.ID_lop_tc JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc JOIN PLAN_HocKyDangKy_TC k ON k.Ky_dang_ky = m.Ky_dang_ky " &
+                "JOIN dmMonHoc dm ON dm.ID_mon = m.ID_mon JOIN STU_DanhSach ds ON ds.ID_sv = d.ID_sv JOIN STU_Lop c ON c.ID_lop = ds.ID_lop " &
+                "WHERE (k.Ky_dang_ky = @dot OR @dot = 0 AND k.Chon_dang_ky = 1) AND ISNULL(d.Huy_dang_ky,0) = 0 AND ds.Trang_thai = 0 AND c.ID_he = @he AND c.Khoa_hoc BETWEEN @tu AND @den " &
+                "AND (@cn = 0 OR c.ID_chuyen_nganh = @cn) ORDER BY dm.Ten_mon", ps.Concat({P("@dot", N(Ky_dang_ky))}).ToArray)
         End Function
 
-        Public Function ThongKeSoLieuDuBao_DangKySom_ChiTiet(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, ID_chuyen_nganh As Object) As DataTable
-            Return DangKySom(Ps(ID_he, Tu_khoa, Den_khoa, ID_chuyen_nganh), True)
+        ' One row per subject, in the screen's column order: ID_dt (all programmes, hidden), STT, the subject, ID_mon (hidden).
+        Public Function ThongKeSoLieuDuBao_DangKySom(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, ID_chuyen_nganh As Object, Optional Ky_dang_ky As Object = 0) As DataTable
+            Dim dt As DataTable = DangKySomDs(Ps(ID_he, Tu_khoa, Den_khoa, ID_chuyen_nganh), Ky_dang_ky).DefaultView.ToTable(True, "ID_mon", "Ky_hieu", "Ten_mon", "So_hoc_trinh")
+            dt.Columns.Add("ID_dt", GetType(Integer)).SetOrdinal(0)
+            dt.Columns.Add("STT", GetType(Integer)).SetOrdinal(1)
+            dt.Columns("ID_mon").SetOrdinal(5)
+            Return dt
         End Function
 
+        Public Function ThongKeSoLieuDuBao_DangKySom_ChiTiet(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, ID_chuyen_nganh As Object, Optional Ky_dang_ky As Object = 0) As DataTable
+            Return DangKySomDs(Ps(ID_he, Tu_khoa, Den_khoa, ID_chuyen_nganh), Ky_dang_ky)
+        End Function
+
+        ' The intakes with their studying students (So_SV).
         Public Function ThongKeSoLieuDuBao_DangKySom_KhoaHoc(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, ID_chuyen_nganh As Object) As DataTable
-            Return DangKySom(Ps(ID_he, Tu_khoa, Den_khoa, ID_chuyen_nganh), True).DefaultView.ToTable(True, "Khoa_hoc")
+            Return Q("SELECT c.Khoa_hoc, COUNT(*) AS So_SV FROM STU_DanhSach ds JOIN STU_Lop c ON c.ID_lop = ds.ID_lop WHERE ds.Trang_thai = 0 AND c.ID_he = @he " &
+                "AND c.Khoa_hoc BETWEEN @tu AND @den AND (@cn = 0 OR c.ID_chuyen_nganh = @cn) GROUP BY c.Khoa_hoc ORDER BY c.Khoa_hoc", Ps(ID_he, Tu_khoa, Den_khoa, ID_chuyen_nganh))
         End Function
 
         Public Function ThongkeTheoDangKySom_Nganh1(Hoc_ky As Integer, Nam_hoc As String, ID_he As Object, ID_khoa As Object, Khoa_hoc As Object, ID_nganh As Object, ID_chuyen_nganh As Object, Optional extra As Object = Nothing) As DataTable
