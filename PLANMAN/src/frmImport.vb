@@ -12,14 +12,19 @@ Public Class frmImport
         End With
         If dlgOpenFile.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.Cursor = Cursors.WaitCursor
-            xlsFileName = dlgOpenFile.FileName
-            workbook.LoadFromFile(xlsFileName)
-            dt = New DataTable
-            cmbChonFile.Items.Clear()
-            For i As Int32 = 0 To workbook.Worksheets.Count - 1
-                cmbChonFile.Items.Add(workbook.Worksheets.Item(i).Name)
-            Next
-            Me.Cursor = Cursors.Default
+            Try
+                xlsFileName = dlgOpenFile.FileName
+                dt = New DataTable
+                cmbChonFile.Items.Clear()
+                workbook.LoadFromFile(xlsFileName)
+                For i As Int32 = 0 To workbook.Worksheets.Count - 1
+                    cmbChonFile.Items.Add(workbook.Worksheets.Item(i).Name)
+                Next
+            Catch ex As Exception
+                Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Finally
+                Me.Cursor = Cursors.Default
+            End Try
         End If
     End Sub
    

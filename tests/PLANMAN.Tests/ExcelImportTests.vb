@@ -73,4 +73,31 @@ Public Class ExcelImportTests
             Next
         End Try
     End Sub
+
+    ' A damaged workbook opened after a good one: the error is shown, the cursor comes back and the first one's sheets go.
+    <Fact>
+    Public Sub Import_DamagedFileOpened_ShowsTheErrorAndDropsTheSheetsOfTheFirst()
+        Dim files = {"A", "B"}.Select(Function(n) IO.Path.Combine(IO.Path.GetTempPath(), "import" & n & "_" & Guid.NewGuid().ToString("N") & ".xlsx")).ToArray()
+        Using pkg As New ExcelPackage()
+            pkg.Workbook.Worksheets.Add("SV").Cells(1, 1).Value = "Ma_sv"
+            pkg.Workbook.Worksheets(1).Cells(2, 1).Value = "SV1"
+            pkg.SaveAs(New IO.FileInfo(files(0)))
+        End Using
+        IO.File.WriteAllText(files(1), "not a workbook")
+        Try
+            Using frm As New frmImport(), answer As New Dialogs() With {.FileName = files(0)}
+                frm.Show()
+                frm.btnImport.PerformClick()
+                frm.cmbChonFile.SelectedIndex = 0
+                answer.FileName = files(1)
+                frm.btnImport.PerformClick()
+                Assert.Equal({Cursors.Default.ToString(), "0", "0"}, {frm.Cursor.ToString(), CStr(frm.cmbChonFile.Items.Count), CStr(frm.dt.Rows.Count)})
+                Assert.Contains(answer.Seen, Function(s) s.StartsWith("Thông báo"))
+            End Using
+        Finally
+            For Each file In files
+                IO.File.Delete(file)
+            Next
+        End Try
+    End Sub
 End Class
