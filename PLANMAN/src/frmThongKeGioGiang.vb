@@ -183,13 +183,13 @@ Public Class frmThongKeGioGiang
     End Sub
 
     Private Sub cmdThongKe_GioGiang_Click(sender As Object, e As EventArgs) Handles cmdThongKe_GioGiang.Click
-        Dim objdulieu As New ESS.Bussines.TimKiemThongKeTKB_BLL()
-        ' The semester comes from the combo's text ("1" or "2") and the department from its ID.
-        Dim tblthongkeMain As DataTable = objdulieu.ThongKe_TienGiang_Main(CInt(cmbHoc_ky.Text), cmbNam_hoc.Text, CInt(cmbID_bm.SelectedValue))
-
-        ' When the query returns no rows, nothing is printed and no message is shown.
-        If tblthongkeMain.Rows.Count = 0 Then Exit Sub
         Try
+            Dim objdulieu As New ESS.Bussines.TimKiemThongKeTKB_BLL()
+            ' The semester comes from the combo's text ("1" or "2") and the department from its ID.
+            Dim tblthongkeMain As DataTable = objdulieu.ThongKe_TienGiang_Main(CInt(cmbHoc_ky.Text), cmbNam_hoc.Text, CInt(cmbID_bm.SelectedValue))
+
+            ' When the query returns no rows, nothing is printed and no message is shown.
+            If tblthongkeMain.Rows.Count = 0 Then Exit Sub
             Dim tblthongkeSub As DataTable = objdulieu.ThongKe_TienGiang_Sub(CInt(cmbHoc_ky.Text), cmbNam_hoc.Text, CInt(cmbID_bm.SelectedValue))
             Cursor = Cursors.WaitCursor
             ' For semester 2 the subtitle reads "HỌC KỲ 2 NĂM HỌC " followed by the year text.

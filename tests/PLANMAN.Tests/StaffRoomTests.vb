@@ -212,8 +212,11 @@ Public Class StaffRoomTests
             Using frm As New frmThongKeGioGiang(), answer = PlanTests.OnModal(seen)
                 frm.Show()
                 frm.cmbNam_hoc.SelectedValue = idKh
-                frm.cmbHoc_ky.SelectedIndex = 0
                 frm.cmbID_bm.SelectedValue = idBm
+                ' no term chosen yet: a message, and the screen stays
+                frm.cmdThongKe_GioGiang.PerformClick()
+                Assert.Single(seen) : seen.Clear()
+                frm.cmbHoc_ky.SelectedIndex = 0
                 frm.cmdThongKe_GioGiang.PerformClick()
                 Dim texts = PlanTests.PreviewTexts()
                 Assert.Equal({"1", "1"}, {"GS-M1-01", "GS-M1-02"}.Select(Function(l) texts(texts.IndexOf(l) - 2)))
