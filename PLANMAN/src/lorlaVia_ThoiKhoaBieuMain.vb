@@ -1273,11 +1273,11 @@ Public Class lorlaVia_ThoiKhoaBieuMain
 #Region "Chuan hoa"
     Private Sub ChuẩnHóaNhómNgànhLớpTCToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ChuẩnHóaNhómNgànhLớpTCToolStripMenuItem.Click
         Try
-            Dim sSQL As String = "SELECT ID_lop_tc,ID_mon_tc FROM PLAN_LopTInCHi_TC WHERE ID_mon_tc IN (SELECT a.ID_mon_tc FROM Plan_PhamViDangKy_TC a INNER JOIN PLAN_MonTinChi_TC b ON a.ID_mon_tc=b.ID_mon_tc WHERE Ky_dang_ky=9)"
+            Dim sSQL As String = "SELECT ID_lop_tc,ID_mon_tc FROM PLAN_LopTInCHi_TC WHERE ID_mon_tc IN (SELECT a.ID_mon_tc FROM Plan_PhamViDangKy_TC a INNER JOIN PLAN_MonTinChi_TC b ON a.ID_mon_tc=b.ID_mon_tc WHERE Ky_dang_ky=" & mKy_dang_ky & ")"
             Dim objBLL As New DanhMuc_Bussines()
             Dim dtLop As DataTable = objBLL.LoadDanhMuc(sSQL)
             For i As Integer = 0 To dtLop.Rows.Count - 1
-                sSQL = "SELECT a.*,convert(nvarchar(5),Khoa_hoc) + '_' + Ma_khoa AS Ky_hieu FROM Plan_PhamViDangKy_TC a INNER JOIN PLAN_MonTinChi_TC b ON a.ID_mon_tc=b.ID_mon_tc INNER JOIN dmKhoa c ON a.ID_khoa=c.ID_khoa WHERE Ky_dang_ky=9 AND a.ID_mon_tc=" & dtLop.Rows(i)("ID_mon_tc")
+                sSQL = "SELECT a.*,convert(nvarchar(5),Khoa_hoc) + '_' + Ma_khoa AS Ky_hieu FROM Plan_PhamViDangKy_TC a INNER JOIN PLAN_MonTinChi_TC b ON a.ID_mon_tc=b.ID_mon_tc INNER JOIN dmKhoa c ON a.ID_khoa=c.ID_khoa WHERE Ky_dang_ky=" & mKy_dang_ky & " AND a.ID_mon_tc=" & dtLop.Rows(i)("ID_mon_tc")
 
                 Dim ptv_chuyennganh_khoahoc As DataTable = objBLL.LoadDanhMuc(sSQL)
                 sSQL = "SELECT ID_lop FROM STU_LOP WHERE ID_he=1"

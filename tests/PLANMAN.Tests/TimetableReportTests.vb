@@ -510,12 +510,19 @@ Public Class TimetableReportTests
         Dim cn = NewId("INSERT INTO dmChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (N'CN-NH', N'Chuyên ngành nhóm')")
         Dim dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_chuyen_nganh, Khoa_hoc) VALUES (" & cn & ", 2030)")
         Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_dts = N'" & dt & "' WHERE ID_lop_tc = " & tc(3))
+        Dim khoa = NewId("INSERT INTO dmKhoa (Ma_khoa, Ten_khoa) VALUES (N'KH-NH', N'Khoa nhóm')")
+        Connect.Execute("INSERT INTO Plan_PhamViDangKy_TC (ID_mon_tc, ID_khoa, Khoa_hoc) VALUES (" & tc(2) & ", " & khoa & ", 2030)")
         Try
             Using frm = OpenPeriod(tc(0))
                 frm.cmdTaoNhom.PerformClick()
+                Assert.Equal("2030-CN-NH", Connect.ExecuteScalar("SELECT Nhom_nganh FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc(3)))
+                ' the normalisation of the groups, on the opened period's registration scope
+                frm.ChuẩnHóaNhómNgànhLớpTCToolStripMenuItem.PerformClick()
             End Using
-            Assert.Equal("2030-CN-NH", Connect.ExecuteScalar("SELECT Nhom_nganh FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc(3)))
+            Assert.Equal("2030_KH-NH", Connect.ExecuteScalar("SELECT Nhom_chuyen_nganh FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & tc(3)))
         Finally
+            Connect.Execute("DELETE FROM Plan_PhamViDangKy_TC WHERE ID_mon_tc = " & tc(2))
+            Connect.Execute("DELETE FROM dmKhoa WHERE ID_khoa = " & khoa)
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
             Connect.Execute("DELETE FROM dmChuyenNganh WHERE ID_chuyen_nganh = " & cn)
             TimetableScreenTests.DropCreditClass(tc)
