@@ -189,6 +189,7 @@ SELECT @@IDENTITY").Rows(0)(0)
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show("Lỗi: " & ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -282,6 +283,7 @@ WHERE c.Hoc_ky = " & mHoc_ky & " AND c.Nam_hoc = '" & Replace(mNam_hoc, "'", "''
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show("Lỗi: " & ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -379,8 +379,8 @@ Public Class PlanTests
         End Try
     End Sub
 
-    ' Merging the plans of one subject in two classes: both plans get the merged class, and the one without weekly periods
-    ' takes those of the one that has them.
+    ' Merging the plans of one subject in two classes: a name too long for the merged class is refused with a message;
+    ' then both plans get the merged class, and the one without weekly periods takes those of the one that has them.
     <Fact>
     Public Sub KeHoachMonChiTiet_MergesTwoClassesPlansOfASubject()
         Const namHoc As String = "2098-2099"
@@ -398,14 +398,17 @@ Public Class PlanTests
                                                  CType(d, lorlaVia_LuaChonLopMonHanhChinh).chkAll.Checked = True
                                                  CType(d, lorlaVia_LuaChonLopMonHanhChinh).btnLuu.PerformClick()
                                              ElseIf d.Text = "Xác nhận" Then
+                                                 If seen.Count = 3 Then d.Controls.OfType(Of TextBox)().First().Text = New String("X"c, 501)
                                                  d.AcceptButton.PerformClick()
                                              End If
                                          End Sub)
                 Dim view = frm.grvDanhSach
                 view.FocusedRowHandle = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetRowCellValue(i, "ID_kh_mon")) = kms(0))
                 frm.btnGhepLop.PerformClick()
+                Assert.Equal({"Xác nhận: Nhập tên lớp ghép", "Thông báo: "}, seen.Skip(2))
+                frm.btnGhepLop.PerformClick()
             End Using
-            Assert.Equal(4, seen.Count)
+            Assert.Equal(7, seen.Count)
             Dim idGhep = CInt(Connect.ExecuteScalar("SELECT ID_lop_ghep FROM Plan_LopGhep WHERE Ten_lop_ghep = N'GH-A_GH-B'"))
             Assert.Equal(lops(0) & "," & lops(1), Connect.ExecuteScalar("SELECT ID_lops FROM Plan_LopGhep WHERE ID_lop_ghep = " & idGhep))
             Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_KeHoachMon WHERE ID_lop_ghep = " & idGhep)))
