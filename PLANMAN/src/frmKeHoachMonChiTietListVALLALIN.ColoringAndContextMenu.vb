@@ -149,7 +149,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             ID_lop = grvDanhSach.GetFocusedRow()("ID_lop")
             ID_mon = grvDanhSach.GetFocusedRow()("ID_mon")
             ' Both IDs must be positive before anything is written. A missing focused row or a
-            ' DBNull value throws, and the Catch ends the action with no message.
+            ' DBNull value throws, and the Catch ends the action with its message.
             If ID_lop > 0 And ID_mon > 0 Then
                 If MessageBox.Show("Xác nhận tách lớp: " & grvDanhSach.GetFocusedRow()("Ten_lop") &
                                    " - Môn: " & grvDanhSach.GetFocusedRow()("Ten_mon") & " ?", "Xác nhận",
@@ -204,6 +204,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             End If
 
         Catch ex As Exception
+            MessageBox.Show("Tách lớp không thành công: " & ex.Message)
         Finally
 
         End Try
@@ -262,6 +263,7 @@ Partial Public Class frmKeHoachMonChiTietListVALLALIN
             End If
 
         Catch ex As Exception
+            MessageBox.Show("Tách lớp không thành công: " & ex.Message)
         Finally
 
         End Try

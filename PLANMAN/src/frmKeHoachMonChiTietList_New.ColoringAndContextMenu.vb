@@ -176,7 +176,7 @@ Partial Public Class frmKeHoachMonChiTietList_New
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Tách lớp không thành công: " & ex.Message)
         Finally
 
         End Try
@@ -239,8 +239,10 @@ Partial Public Class frmKeHoachMonChiTietList_New
                 End If
             End If
 
+        Catch ex As InvalidCastException
+            ' Non-numeric or cancelled input: nothing was split.
         Catch ex As Exception
-
+            MessageBox.Show("Tách lớp không thành công: " & ex.Message)
         Finally
 
         End Try
