@@ -79,9 +79,8 @@ Partial Public Class frmMoLopVaPhanPhong
             ' Clone copies the schema, including Ma_loi, but no rows.
             Dim error_list As DataTable = dt.Clone
             For Each dr As DataRow In dt.Rows
-                ' The row values are converted to Integer here, outside the function's Try. A
-                ' DBNull stops the whole loop in the outer Catch, and a fractional credit value is
-                ' rounded.
+                ' The row values are converted here (ids to Integer, credits to Double), outside
+                ' the function's Try. A DBNull stops the whole loop in the outer Catch.
                 Dim error_Dr As String = isCheckTinhDungDanSoTinChi(dr("ID_mon_tc"), dr("ID_lop_tc"), dr("So_hoc_trinh"))
                 If error_Dr <> "" Then
                     dr("Ma_loi") = error_Dr
@@ -102,7 +101,7 @@ Partial Public Class frmMoLopVaPhanPhong
     ''' Exceptions become the message, so one bad row does not stop the batch. Unlike the single-row
     ''' check, this updates without asking.
     ''' </summary>
-    Private Function isCheckTinhDungDanSoTinChi(ByVal ID_mon_tc As Integer, ByVal ID_lop_tc As Integer, ByVal So_hoc_trinh As Integer) As String
+    Private Function isCheckTinhDungDanSoTinChi(ByVal ID_mon_tc As Integer, ByVal ID_lop_tc As Integer, ByVal So_hoc_trinh As Double) As String
         Try
             Dim ID_lops As String = ""
             Dim dt As DataTable = Connect.SelectTable("SELECT STUFF((SELECT ','+ a.ID_lops FROM (     SELECT DISTINCT b.ID_lops FROM PLAN_MonTinChi_TC a JOIN     PLAN_LopTinChi_TC b ON b.ID_mon_tc = a.ID_mon_tc     WHERE a.ID_mon_tc = " & ID_mon_tc & " AND b.ID_lops <> '' ) a FOR XML PATH('')),1,1,'') AS Full__", False, CacheConnect.CacheExpiryTime.FiveMinutes)
@@ -167,7 +166,7 @@ Partial Public Class frmMoLopVaPhanPhong
                 Dim dts As DataTable = Connect.SelectTable("SELECT * FROM PLAN_SukiensTinChi_TC a 
 " & $"WHERE a.ID_lop_tc = {dr("ID_lop_tc")} And EXISTS" & "
 (
-  SELECT * FROM PLAN_SukiensTinChi_TC sk WHERE (sk.ID_cb = a.ID_cb Or sk.ID_phong = a.ID_phong)
+  SELECT * FROM PLAN_SukiensTinChi_TC sk WHERE sk.ID <> a.ID AND (sk.ID_cb = a.ID_cb Or sk.ID_phong = a.ID_phong)
   AND sk.Tu_ngay <= a.Den_ngay AND sk.Den_ngay >= a.Tu_ngay
   And sk.Thu = a.Thu And sk.Tiet <= (a.Tiet + a.So_tiet-1) And (sk.Tiet + sk.So_tiet -1) >= a.Tiet
   AND a.Tiet >=0 AND sk.Tiet >=0 AND a.Thu >=0 AND sk.Thu >= 0

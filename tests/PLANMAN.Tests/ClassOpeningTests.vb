@@ -180,7 +180,8 @@ Public Class ClassOpeningTests
     End Function
 
     ' Tách lớp (context menu) moves the focused class onto a copy of its subject offer; Sao chép lớp copies the class
-    ' (named from the count of its subject's classes) with its session under a copy of the offer.
+    ' (named from the count of its subject's classes) with its session under a copy of the offer, without taking the
+    ' class's own session for a clash.
     <Fact>
     Public Sub TachLopAndSaoChep_PutTheClassUnderACopyOfItsSubject()
         Dim d = Make()
@@ -199,6 +200,7 @@ Public Class ClassOpeningTests
                 Assert.Equal({"TKB-TC.1", "TKB-TC02"}, Enumerable.Range(0, v.DataRowCount).Select(Function(i) CStr(v.GetRowCellValue(i, "Ten_lop_tc"))).OrderBy(Function(x) x))
             End Using
             Assert.Equal("Thông báo: Thành công  Ok", seen(1))
+            Assert.DoesNotContain(seen, Function(x) x.Contains("bị trùng"))
             Assert.Equal({"TKB-TC.1:True:", "TKB-TC02:False:1,0,3,1,2"}, Classes(d, "l.Ten_lop_hp, l.ID_mon_tc = " & d(1)(2) & ", (SELECT CONCAT(Thu, ',', Tiet, ',', So_tiet, ',', Tu_tuan, ',', Den_tuan) FROM PLAN_SukiensTinChi_TC s WHERE s.ID_lop_tc = l.ID_lop_tc AND l.ID_lop_tc <> " & d(1)(3) & ")"))
         Finally
             Drop(d)
@@ -495,7 +497,8 @@ Public Class ClassOpeningTests
     End Sub
     ' The checks against the programme (2 credits, 30 + 0 periods) and the subject plan (20 + 10 periods) of the class's
     ' administrative class: Kiểm tra số tín chỉ (focused class, confirmed) and Kiểm tra tín chỉ toàn bộ (every class)
-    ' take the programme's credits, the period checks of the ticked classes the plan's or the programme's periods.
+    ' take the programme's credits (also in place of a fractional value), the period checks of the ticked classes the plan's
+    ' or the programme's periods.
     <Fact>
     Public Sub KiemTra_TakeTheCreditsAndPeriodsOfTheProgrammeOrPlan()
         Dim d = Make()
@@ -510,13 +513,15 @@ Public Class ClassOpeningTests
                     b.PerformClick()
                     state()
                 Next
-                Connect.Execute("UPDATE PLAN_MonTinChi_TC SET So_tin_chi = 3 WHERE ID_mon_tc = " & d(1)(2))
-                frm.btnReload.PerformClick()
-                frm.btnKiemTraTinChiToanBo.PerformClick()
-                state()
+                For Each tc In {"3", "2.4"}
+                    Connect.Execute("UPDATE PLAN_MonTinChi_TC SET So_tin_chi = " & tc & " WHERE ID_mon_tc = " & d(1)(2))
+                    frm.btnReload.PerformClick()
+                    frm.btnKiemTraTinChiToanBo.PerformClick()
+                    state()
+                Next
             End Using
-            Assert.Equal({"2::", "2:20:10", "2:30:0", "2:30:0"}, states)
-            Assert.Equal({"Thành công", "Thành công: 1", "Thành công: 1", "Thành công"}, seen.Where(Function(x) x.Contains("Thành công")).Select(Function(x) x.Substring(x.IndexOf("Thành công")).Split(ChrW(10))(0).Replace("  Ok", "").Trim()))
+            Assert.Equal({"2::", "2:20:10", "2:30:0", "2:30:0", "2:30:0"}, states)
+            Assert.Equal({"Thành công", "Thành công: 1", "Thành công: 1", "Thành công", "Thành công"}, seen.Where(Function(x) x.Contains("Thành công")).Select(Function(x) x.Substring(x.IndexOf("Thành công")).Split(ChrW(10))(0).Replace("  Ok", "").Trim()))
         Finally
             Drop(d)
         End Try
