@@ -57,12 +57,12 @@ Public Class lorlaVia_DanhMucCoSo_Item
                 pars(5) = New SqlParameter("@isCo_so_thuc_tap", chkIsCoSoThucTap.Checked)
                 ESSConnect.Connect.ExecuteSP("PLAN_dmCoSoDaoTao_Insert", pars)
             End If
-            ' An exception jumps past this line and the message, so a failed save leaves Tag
-            ' unchanged.
+            ' An exception jumps past this line and the message to the Catch, which shows it, so
+            ' a failed save leaves Tag unchanged.
             Me.Tag = True
             Thongbao("Thành công", MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub btnThoat_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnThoat.Click

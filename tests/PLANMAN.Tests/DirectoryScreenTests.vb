@@ -338,6 +338,7 @@ Public Class DirectoryScreenTests
                             "DELETE FROM dmBoMon WHERE ID_bm = " & bm & vbCrLf & "DELETE FROM dmKhoa WHERE ID_khoa = " & khoa)
         End Try
     End Sub
+    ' A code too long for the column is refused with the database's message (the dialog stays open); a fitting one is saved.
     <Fact>
     Public Sub DanhMucCoSo_AddsACampus_AndEditsIt()
         Connect.Execute("INSERT INTO dmCoSoDaoTao (Ma_co_so, Ten_co_so) VALUES (N'DC-CS1', N'Cơ sở có sẵn')")
@@ -348,8 +349,10 @@ Public Class DirectoryScreenTests
                 frm.Show()
                 Dim view = frm.grvDanhSach
                 view.FocusedRowHandle = RowOf(view, "Ma_co_so", "DC-CS1")
-                Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn6), "",
+                Dim seen = Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn6), "",
                     Sub(d As lorlaVia_DanhMucCoSo_Item)
+                        d.txtMa_co_so.Text = New String("X"c, 201)
+                        d.btnLuu.PerformClick()
                         d.txtMa_co_so.Text = "DC-CS2"
                         d.txtTen_co_so.Text = "Cơ sở mới"
                         d.txtDia_chi.Text = "Số 1 phố Thử"
@@ -357,6 +360,7 @@ Public Class DirectoryScreenTests
                         d.btnLuu.PerformClick()
                     End Sub)
                 Assert.Equal({"Cơ sở mới", "Số 1 phố Thử", "True"}, saved().Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+                Assert.Equal({False, True}, seen.Select(Function(x) x.Contains("Thành công")).ToArray())
                 view.FocusedRowHandle = RowOf(view, "Ma_co_so", "DC-CS2")
                 Steps(Sub() CatalogueScreenTests.PressCell(view, frm.GridColumn7), "",
                     Sub(d As lorlaVia_DanhMucCoSo_Item)
