@@ -3,9 +3,10 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' Exam details of a subject plan for frmKeHoachThi_MILAREX: date, period pair, duration, periods, exam
 ''' form, group, number of rooms and students, sitting, and the classes sitting together (grdDanhSachLop,
-''' filled by the caller). Lưu writes them to PLAN_KeHoachMonChiTiet_Thi for each listed class (keyed as the
-''' caller reads them back: ID_kh_mon given, ID_lop = the row's ID_kh_mon), links the classes to the exam
-''' group in PLAN_KeHoachThi_NhomThi_LopTinChi and sets Tag = 1.
+''' filled by the caller). Lưu, unless a listed class has another exam on that date and period pair, writes
+''' them to PLAN_KeHoachMonChiTiet_Thi for each listed class (keyed as the caller reads them back: ID_kh_mon
+''' given, ID_lop = the row's ID_kh_mon), links the classes to the exam group in
+''' PLAN_KeHoachThi_NhomThi_LopTinChi and sets Tag = 1.
 ''' </summary>
 Public Class frmKeHoachThi
     Inherits Form
@@ -77,6 +78,11 @@ Public Class frmKeHoachThi
             Dim dv As DataView = TryCast(grdDanhSachLop.DataSource, DataView)
             If dv Is Nothing OrElse dv.Count = 0 Then
                 Thongbao("Không có lớp nào trong danh sách thi", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
+            Dim kt As New ESS.Bussines.KehoachMonChiTiet_BLL
+            If dv.Cast(Of DataRowView)().Any(Function(r) Not kt.isOK(CInt(r("ID_kh_mon")), dtpNgay_thi.Value, cmbCap_tiet.SelectedIndex, mID_kh_mon)) Then
+                Thongbao("Trùng lịch thi", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
             End If
             For Each r As DataRowView In dv

@@ -95,7 +95,7 @@ Partial Public Class frmKeHoachThi_MILAREX
                     Dim str As String = ""
                     ' Lists only the classes linked to the stored exam group nhom_thi. Quotes in
                     ' the school year are doubled before it goes into the SQL.
-                    str = "SELECT ID_kh_mon,a.ID_lop,Ten_lop,Chuyen_nganh,So_sv_lop,ID_hinh_thuc" & _
+                    str = "SELECT k.ID_kh_mon,a.ID_lop,Ten_lop,Chuyen_nganh,So_sv_lop,ID_hinh_thuc" & _
                     " FROM STU_Lop a INNER JOIN STU_ChuyenNganh b ON a.ID_chuyen_nganh=b.ID_chuyen_nganh" & _
                     " LEFT JOIN PLAN_KeHoachThi_NhomThi_LopTinChi c ON a.ID_lop=c.ID_lop" & _
                     " LEFT JOIN (SELECT ID_lop, Count(*) So_sv_lop FROM STU_DANHSACH WHERE Trang_thai=0 GROUP BY ID_LOP) d ON a.ID_lop=d.ID_lop" & _
@@ -183,6 +183,12 @@ Partial Public Class frmKeHoachThi_MILAREX
             Sukien.So_tiet = CType(frm.txtSo_tiet.Text, Integer)
             Sukien.Tiet = frm.cmbCap_tiet.SelectedIndex
             Sukien.Hinh_thuc = CType(frm.cmbHinhThuc.SelectedValue, String)
+            ' The clash check runs before the event write below. A clash leaves the grid row
+            ' unchanged and writes nothing.
+            If Not (mkhMonCT.isOK(ID_lop, frm.dtpNgay_thi.Value, frm.cmbCap_tiet.SelectedIndex, ID_kh_mon)) Then
+                Thongbao("Trùng lịch thi", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
             ' Keeps one exam event per plan and class: an existing one is updated, otherwise a new
             ' one is inserted.
             If clsXepLT_THI.Check_SkKhacLop_Thi(ID_kh_mon, ID_lop) > 0 Then
@@ -192,12 +198,6 @@ Partial Public Class frmKeHoachThi_MILAREX
             End If
             'Đánh lịch thi
             Dim TrungLich As Boolean = False
-            ' The clash check runs after the event write above. A clash leaves the grid row
-            ' unchanged and does not undo that write.
-            If Not (mkhMonCT.isOK(ID_lop, frm.dtpNgay_thi.Value, frm.cmbCap_tiet.SelectedIndex)) Then
-                Thongbao("Trùng lịch thi", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-                Exit Sub
-            End If
 
             Dim dtv As DataView = fg.DataSource
             Dim ID_mon_new As Integer = IIf(IsNumeric(fg(fg.RowSel, "ID_mon")), fg(fg.RowSel, "ID_mon"), 0)

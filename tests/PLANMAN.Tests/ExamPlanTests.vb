@@ -122,6 +122,64 @@ Public Class ExamPlanTests
         End Using
     End Sub
 
+    ' (frmKeHoachThi_MILAREX, opened by no menu) A double-click on a subject's week gives the class an exam on the date and
+    ' period pair typed in the dialog; the same date and pair in another week clash with it and store nothing; the exam
+    ' opens again (its group's classes listed) and is saved again without clashing with itself.
+    <Fact>
+    Public Sub KeHoachThi_PlacesAnExam_AndRefusesOneThatClashesWithIt()
+        Dim kh = NewId("INSERT INTO PLAN_KeHoachNam (Nam_hoc) VALUES (N'2051-2052')")
+        Dim w1 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 1, '2051-09-04', '2051-09-10')")
+        Dim w2 = NewId("INSERT INTO PLAN_KeHoachTuan (ID_kh, Tuan_thu, Tu_ngay, Den_ngay) VALUES (" & kh & ", 2, '2051-09-11', '2051-09-17')")
+        Connect.Execute("INSERT INTO PLAN_KeHoachKy (Hoc_ky, Nam_hoc, Tu_tuan, Den_tuan) VALUES (1, N'2051-2052', 1, 2)")
+        Dim cn = NewId("INSERT INTO STU_ChuyenNganh (Chuyen_nganh) VALUES (N'KHT-CN')")
+        Dim mon = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon) VALUES (N'KHT-M1', N'Môn thi lịch')")
+        Dim dt = NewId("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, Khoa_hoc) VALUES (0, 2051)")
+        Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, So_hoc_trinh) VALUES (" & dt & ", " & mon & ", 2)")
+        Dim lop = NewId("INSERT INTO STU_Lop (Ten_lop, ID_chuyen_nganh, ID_dt) VALUES (N'KHT-L1', " & cn & ", " & dt & ")")
+        Dim km = NewId("INSERT INTO PLAN_KeHoachMon (Hoc_ky, Nam_hoc, ID_lop, ID_mon) VALUES (1, N'2051-2052', " & lop & ", " & mon & ")")
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using frm As New frmKeHoachThi_MILAREX()
+                frm.Show()
+                Dim bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, t = GetType(frmKeHoachThi_MILAREX)
+                t.GetField("mHoc_ky", bf).SetValue(frm, 1)
+                t.GetField("mNam_hoc", bf).SetValue(frm, "2051-2052")
+                ' The grid as the screen fills it: 24 leading columns, a column "T.<ID_kh_tuan>" a week, rows of the plan from row 5.
+                Dim tb As New DataTable
+                For i = 0 To 23 : tb.Columns.Add("c" & i) : Next
+                For Each c In {"T." & w1, "T." & w2, "ID_kh_mon", "ID_lop", "ID_mon", "ID_bo_mon", "Ten_mon", "So_tiet_thi", "ID_nhom_thi", "Chon"} : tb.Columns.Add(c) : Next
+                For i = 0 To 5 : tb.Rows.Add(tb.NewRow().ItemArray.Take(26).Concat({CObj(km), lop, mon, 0, "Môn thi lịch"}).ToArray()) : Next
+                frm.fg.DataSource = tb.DefaultView
+                Dim place = Function(w As Integer)
+                                frm.fg.Select(5, frm.fg.Cols("T." & w).Index)
+                                Return DirectoryScreenTests.Steps(Sub() t.GetMethod("fg_DoubleClick", bf).Invoke(frm, {frm.fg, EventArgs.Empty}), "",
+                                    Sub(d As frmKeHoachThi)
+                                        d.dtpNgay_thi.Checked = True
+                                        d.dtpNgay_thi.Value = New Date(2051, 9, 6)
+                                        d.cmbCap_tiet.SelectedIndex = 1
+                                        d.Controls.OfType(Of Button)().First(Function(b) b.Text = "Lưu").PerformClick()
+                                    End Sub)
+                            End Function
+                Assert.Empty(place(w1))
+                Assert.Equal({"Thông báo: Trùng lịch thi"}, place(w2))
+                Assert.Empty(place(w1))
+            End Using
+            Assert.Equal({w1 & ":2051-09-06:1"}, Connect.SelectTable("SELECT ID_kh_mon, CONVERT(NVARCHAR(10), Ngay_thi, 120), Cap_tiet_thi FROM PLAN_KeHoachMonChiTiet_Thi WHERE ID_lop = " & km).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(":", r.ItemArray)))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_KeHoachMonChiTiet_Thi WHERE ID_lop = " & km)
+            Connect.Execute("DELETE FROM PLAN_KeHoachThi_NhomThi_LopTinChi WHERE ID_kh_mon = " & km)
+            Connect.Execute("DELETE FROM PLAN_KeHoachMon WHERE ID_kh_mon = " & km)
+            Connect.Execute("DELETE FROM STU_Lop WHERE ID_lop = " & lop)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = " & dt)
+            Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTao WHERE ID_dt = " & dt)
+            Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & mon)
+            Connect.Execute("DELETE FROM STU_ChuyenNganh WHERE ID_chuyen_nganh = " & cn)
+            Connect.Execute("DELETE FROM PLAN_KeHoachKy WHERE Nam_hoc = N'2051-2052'")
+            Connect.Execute("DELETE FROM PLAN_KeHoachTuan WHERE ID_kh = " & kh)
+            Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & kh)
+        End Try
+    End Sub
+
     ''' <summary>Ticks every row of the class chooser's grid and presses its button.</summary>
     Private Shared Sub TickAll(f As Form)
         For Each r As DataRow In CType(f.Controls.OfType(Of DataGridView)().First().DataSource, DataTable).Rows

@@ -8,17 +8,18 @@ Namespace ESS.Bussines
             Return Q("SELECT * FROM PLAN_KeHoachMonChiTiet_Thi WHERE ID_kh_mon = @m AND ID_lop = @l", P("@m", ID_kh_mon), P("@l", ID_lop))
         End Function
 
-        ' First and last day of the term of the plan (its weeks in PLAN_KeHoachKy).
+        ' First and last day of the term (its weeks in PLAN_KeHoachKy) of the week ID_kh_mon: the screen passes the ID_kh_tuan
+        ' of its week column "T.<ID_kh_tuan>".
         Public Sub Load_KehoachMonChiTiet_Thi_ThoiGian(ID_kh_mon As Integer, ByRef Ngay_bat_dau As Date, ByRef Ngay_ket_thuc As Date)
-            Dim dt As DataTable = Q("SELECT MIN(w.Tu_ngay) AS a, MAX(w.Den_ngay) AS b FROM PLAN_KeHoachMon km JOIN PLAN_KeHoachKy k ON k.Hoc_ky = km.Hoc_ky AND k.Nam_hoc = km.Nam_hoc " &
-                                    "JOIN PLAN_KeHoachNam n ON n.Nam_hoc = km.Nam_hoc JOIN PLAN_KeHoachTuan w ON w.ID_kh = n.ID_kh AND w.Tuan_thu BETWEEN k.Tu_tuan AND k.Den_tuan WHERE km.ID_kh_mon = @m", P("@m", ID_kh_mon))
+            Dim dt As DataTable = Q("SELECT MIN(w.Tu_ngay) AS a, MAX(w.Den_ngay) AS b FROM PLAN_KeHoachTuan x JOIN PLAN_KeHoachNam n ON n.ID_kh = x.ID_kh JOIN PLAN_KeHoachKy k ON k.Nam_hoc = n.Nam_hoc " &
+                                    "AND x.Tuan_thu BETWEEN k.Tu_tuan AND k.Den_tuan JOIN PLAN_KeHoachTuan w ON w.ID_kh = n.ID_kh AND w.Tuan_thu BETWEEN k.Tu_tuan AND k.Den_tuan WHERE x.ID_kh_tuan = @m", P("@m", ID_kh_mon))
             If dt.Rows.Count > 0 AndAlso IsDate(dt.Rows(0)("a")) Then Ngay_bat_dau = CDate(dt.Rows(0)("a")) : Ngay_ket_thuc = CDate(dt.Rows(0)("b"))
         End Sub
 
-        ' True when the class has no other exam on that date in that period pair.
-        Public Function isOK(ID_lop As Integer, Ngay_thi As Date, Cap_tiet As Integer) As Boolean
-            Return N(S("SELECT COUNT(*) FROM PLAN_KeHoachMonChiTiet_Thi WHERE ID_lop = @l AND CAST(Ngay_thi AS DATE) = @d AND Cap_tiet_thi = @c",
-                       P("@l", ID_lop), P("@d", Ngay_thi.Date), P("@c", Cap_tiet))) = 0
+        ' True when the class has no other exam on that date in that period pair (its own exam of the week ID_kh_mon aside).
+        Public Function isOK(ID_lop As Integer, Ngay_thi As Date, Cap_tiet As Integer, ID_kh_mon As Integer) As Boolean
+            Return N(S("SELECT COUNT(*) FROM PLAN_KeHoachMonChiTiet_Thi WHERE ID_lop = @l AND CAST(Ngay_thi AS DATE) = @d AND Cap_tiet_thi = @c AND ID_kh_mon <> @m",
+                       P("@l", ID_lop), P("@d", Ngay_thi.Date), P("@c", Cap_tiet), P("@m", ID_kh_mon))) = 0
         End Function
 
         Private Const ThiRows As String = "SELECT t.*, l.Ten_lop, m.Ky_hieu, m.Ten_mon, m.ID_bm, bm.Bo_mon, w.Tuan_thu FROM PLAN_KeHoachMonChiTiet_Thi t JOIN PLAN_KeHoachMon km ON km.ID_kh_mon = t.ID_kh_mon " &
