@@ -231,8 +231,8 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 Tu_tiet = db(lRowHandle).Item("Tu_tiet") - 1
 
                 If Ca = 0 Then So_tiet_ca_TC = 5
-                If Ca = 1 Then So_tiet_ca_TC = 10
-                If Ca = 2 Then So_tiet_ca_TC = 15
+                If Ca = 1 Then So_tiet_ca_TC = 5
+                If Ca = 2 Then So_tiet_ca_TC = 5
 
                 ' A chosen shift forces a fixed five-period block (1-5, 6-10 or 11-15) over
                 ' whatever was typed. The local Tu_tiet was taken before this reset, while
@@ -340,11 +340,11 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 Thu = -1
             End If
 
-            ' The limit is set from the row's CaID before Ca is recomputed from the start period
-            ' below.
+            ' Each shift holds five periods (1-5, 6-10, 11-15), whatever the row's CaID; the limit
+            ' below is the end of the shift that the start period falls in.
             If Ca = 0 Then So_tiet_ca_TC = 5
-            If Ca = 1 Then So_tiet_ca_TC = 10
-            If Ca = 2 Then So_tiet_ca_TC = 15
+            If Ca = 1 Then So_tiet_ca_TC = 5
+            If Ca = 2 Then So_tiet_ca_TC = 5
 
             If db(lRowHandle).Item("Tu_tiet").ToString <> "" Then
                 Tu_tiet = db(lRowHandle).Item("Tu_tiet") - 1

@@ -123,6 +123,7 @@ Public Class TimetableClashTests
                     Assert.Contains(answer.Seen, Function(s) s.Contains("sang tiết học của ca học khác"))
                     Assert.Equal(0, CInt(Connect.ExecuteScalar("SELECT Tiet FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1"))))
                     v.SetRowCellValue(0, frm.colTu_tiet1, 13)
+                    v.SetRowCellValue(0, frm.colTu_tiet1, 9) ' periods 9-11 of the third-shift row run past the second shift: refused
                 End Using
             End Using
             Assert.Equal("12 3 2", String.Join(" ", Connect.SelectTable("SELECT Tiet, So_tiet, Ca_hoc FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skA1")).Rows(0).ItemArray))
