@@ -288,17 +288,24 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
             Next
 
             Return tb
-        Catch
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo")
         End Try
-        ' Any exception while building the table returns Nothing instead of a partial table.
+        ' Any exception while building the table is shown and returns Nothing instead of a
+        ' partial table, and the print menu then opens no report.
         Return Nothing
     End Function
 
     Private Sub InThờiKhóaBiểuToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InThờiKhóaBiểuToolStripMenuItem.Click
+        ' Before a period is opened there is no plan to print, as the views of the same menu say.
+        If mKy_dang_ky <= 0 Then
+            Thongbao("Bạn chọn kỳ đăng ký !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Return
+        End If
 
         ' The auxiliary-term flag is passed to the query as 1 or 0.
         Dim tb As DataTable = InBaoCao_TKB_TinChi(plan.Hoc_ky, plan.Nam_hoc, IIf(mKy_phu, 1, 0))
-        If tb.Rows.Count > 0 Then
+        If tb IsNot Nothing AndAlso tb.Rows.Count > 0 Then
             ' Sorting by department, then subject, lets the report group sessions under each
             ' department.
             tb.DefaultView.Sort = "Bo_mon,Ten_mon"

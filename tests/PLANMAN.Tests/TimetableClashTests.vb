@@ -206,6 +206,17 @@ Public Class TimetableClashTests
         End Try
     End Sub
 
+    ' Its "In thời khóa biểu" before a period is opened asks for one, as the views of the same menu do.
+    <Fact>
+    Public Sub PrintedTimetable_BeforeAPeriodIsOpened_AsksForOne()
+        Assert.True(Program.SignIn("admin"))
+        Using frm As New lorlaVia_LopHocPhanTinChi_DanhSach(), answer As New Dialogs("OK")
+            frm.Show()
+            frm.InThờiKhóaBiểuToolStripMenuItem.PerformClick()
+            Assert.Contains(answer.Seen, Function(s) s.Contains("Bạn chọn kỳ đăng ký"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub DeletingTheFocusedSubject_RemovesItWithItsClassesAndScope()
         Dim k = MakePeriod()
