@@ -357,7 +357,7 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
                 End If
             Next
 
-            ' Entries build up until the next Tải clears the list.
+            ' Entries build up until the next Tải or Xem các lớp trùng clears the list.
             ListSkAdd.Add(skAdd)
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -402,8 +402,12 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
                 mdlMsg.Thongbao("Các thông tin không được để trống", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Return
             End If
-            ' ListSkAdd is kept: the grid and its "#" marks stay as they are, and Lưu hands the
-            ' added slots to the caller.
+            ' This also empties ListSkAdd, while the "#" marks already placed in the grid stay
+            ' visible.
+            If Not ListSkAdd Is Nothing Then
+                ListSkAdd.Clear()
+            End If
+
             If Not ListSkEdit Is Nothing Then
                 ListSkEdit.Clear()
             End If

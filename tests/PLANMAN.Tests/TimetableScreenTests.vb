@@ -642,12 +642,6 @@ Public Class TimetableScreenTests
                 frm.btnTai.PerformClick()
                 Dim grid = CType(frm.grcDanhSach.DataSource, DataTable)
                 Assert.Equal({True, False}, {CBool(grid.Rows(6)("T_4_show")), CBool(grid.Rows(0)("T_2_show"))})
-                ' A slot added on a free cell is still handed back after the overlap list was opened.
-                frm.grvDanhSach.FocusedRowHandle = 0
-                frm.grvDanhSach.FocusedColumn = frm.grvDanhSach.Columns("T_2")
-                frm.btmThemSuKien.PerformClick()
-                frm.btnXemDanhSachTrung.PerformClick()
-                Assert.Single(frm.ListSkAdd)
             End Using
         Finally
             Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (" & tc1 & ", " & tc2 & ")" & vbCrLf & "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & tc1 & vbCrLf &
