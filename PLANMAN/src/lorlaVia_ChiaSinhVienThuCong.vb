@@ -233,11 +233,11 @@ ORDER BY e.Ten_phong, d.Ten_lop, LEFT(dbo.getName(c.Ho_ten),1), dbo.getName(c.Ho
 TCT_DotThi_Phong b ON a.ID_dot_thi_phong = b.ID_dot_thi_phong 
 WHERE ISNULL(a.SBD,'') <> '' AND b.ID_mons = {0} AND b.ID_dot_thi = {1} AND b.[Group] = {2} AND b.ID_thanh_phan_thi = {3} ORDER BY a.SBD DESC", ID_mon, ID_dot_thi, Group, ID_thanh_phan_thi), False, CacheConnect.CacheExpiryTime.FiveMinutes)
 
-                If dtSbdMax.Rows.Count = 1 Then
-                    ' A value such as "0125" gives mSbdMax 125 and a length of 4, so the caption
-                    ' shows "0125" again. A non-numeric SBD makes CType throw, and the catch below
-                    ' shows the error.
-                    mSbdMax = CType(dtSbdMax.Rows(0)(0).ToString, Integer)
+                ' A value such as "0125" gives mSbdMax 125 and a length of 4, so the caption
+                ' shows "0125" again. A non-numeric SBD keeps the previous maximum, as no SBD does.
+                Dim sbdMax As Integer
+                If dtSbdMax.Rows.Count = 1 AndAlso Integer.TryParse(dtSbdMax.Rows(0)(0).ToString, sbdMax) Then
+                    mSbdMax = sbdMax
                     mDoDaiSbd = dtSbdMax.Rows(0)(0).ToString.Length
                 End If
 

@@ -285,8 +285,9 @@ Public Class ScreenAuditTests
         Connect.Execute("DELETE FROM STU_DanhSach WHERE ID_lop = " & lop & vbCrLf & "DELETE FROM STU_HoSoSinhVien WHERE Ma_sv LIKE N'AU-SV%'" & vbCrLf & "DELETE FROM STU_Lop WHERE ID_lop = " & lop)
     End Sub
 
-    ' Manual division of a room (from lorlaVia_ChiaSoLuongPhong's btnChiaThuCong): the typed numbers and notes are saved,
-    ' a room like the first is added and the chosen room deleted with its students.
+    ' Manual division of a room (from lorlaVia_ChiaSoLuongPhong's btnChiaThuCong): the typed numbers (one not numeric)
+    ' and notes are saved, a ticked student removed, a room like the first added and the chosen room deleted with its
+    ' students.
     <Fact>
     Public Sub ChiaSinhVienThuCong_SavesTheTypedNumbersAndNotes_AddsARoom_AndDeletesTheChosenOne()
         Dim lop = NewStudents()
@@ -299,12 +300,16 @@ Public Class ScreenAuditTests
             Using frm As New lorlaVia_ChiaSinhVienThuCong(room, dot, 990221, 0, 0), answer As New Dialogs("Yes")
                 frm.Show()
                 Dim v = frm.grvDanhSach
-                v.SetRowCellValue(RowOf(v, "Ma_sv", "AU-SV2"), "SBD", "007")
+                v.SetRowCellValue(RowOf(v, "Ma_sv", "AU-SV2"), "SBD", "A07")
                 v.SetRowCellValue(RowOf(v, "Ma_sv", "AU-SV2"), "Ghi_chu", "Muộn")
                 frm.btnCapNhatThongTin.PerformClick()
-                Assert.Equal("001:;007:Muộn", String.Join(";", Connect.SelectTable("SELECT SBD, Ghi_chu FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & room & " ORDER BY SBD").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+                Assert.Equal("001:;A07:Muộn", String.Join(";", Connect.SelectTable("SELECT SBD, Ghi_chu FROM TCT_DotThi_ThiSinh WHERE ID_dot_thi_phong = " & room & " ORDER BY SBD").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1))))
+                ' the list still refreshes after a number that is not numeric: the student removed leaves it
+                v.SetRowCellValue(RowOf(v, "Ma_sv", "AU-SV1"), "Chon", True)
+                frm.btnXoaSv.PerformClick()
+                Assert.Equal(1, v.RowCount)
                 frm.btnThemPhong.PerformClick()
-                Assert.Equal("P 1/3/2:2;P 2/3/2:0", rooms())
+                Assert.Equal("P 1/3/2:1;P 2/3/2:0", rooms())
                 frm.cmbID_phong.SetEditValue(room)
                 frm.btnXoaPhong.PerformClick()
                 Assert.Equal("P 2/3/2:0", rooms())
