@@ -776,7 +776,7 @@ Public Class lorlaVia_DangKyLopHocPhanTinChiChoNhieu
                                 Dim Ho_ten As String = grvDanhSach.GetRowCellValue(j, "Ho_ten")
                                 If Con_trong > 0 Then
                                     Dim ID_sv As String = grvDanhSach.GetRowCellValue(j, "ID_sv")
-                                    If CheckCongNoTaiChinhSinhVien(ID_sv, 0, "") Then
+                                    If CheckCongNoTaiChinhSinhVien(ID_sv, 0, "") Or chkKiemTraCongNoTaiChinh.Checked = False Then
                                         If Not IsExisted(ID_sv, ID_lop_tc, ID_lop_lt) Then
                                             If Not IsTrungLichSinhVien(ID_sv, ID_lop_tc, Ky_dang_ky) Then
                                                 DangKy(ID_sv, ID_lop_tc)

@@ -34,6 +34,8 @@ Public Class RegistrationTests
 
     Friend Shared Sub Remove(k As Dictionary(Of String, Integer))
         If k.ContainsKey("kh") Then Connect.Execute("DELETE FROM PLAN_KeHoachNam WHERE ID_kh = " & k("kh"))
+        Connect.Execute("DELETE FROM ACC_BienLaiThietLap WHERE ID_he = " & k("he"))
+        Connect.Execute("DELETE FROM ACC_TongHopCongNoHocPhi WHERE ID_sv LIKE N'DK-SV%'")
         Connect.Execute("DELETE FROM Log_DangKy_TC WHERE ID_sv LIKE N'DK-SV%'")
         Connect.Execute("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv LIKE N'DK-SV%'")
         Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & k("montc") & ")")
@@ -58,6 +60,9 @@ Public Class RegistrationTests
     <Fact>
     Public Sub ChoNhieu_RegistersTheTickedStudentsInTheTickedCreditClass()
         Dim k = MakeData()
+        ' DK-SV2 owes more than the programme's limit, which the unticked debt-check box leaves aside.
+        Connect.Execute("INSERT INTO ACC_BienLaiThietLap (ID_he, isCheckCongNoDangKyTrenPM, CongNoToiDaKhiDangKy) VALUES (" & k("he") & ", 1, 500000)")
+        Connect.Execute("INSERT INTO ACC_TongHopCongNoHocPhi (ID_sv, Thieu_thua) VALUES (N'DK-SV2', 800000)")
         Try
             Assert.True(Program.SignIn("admin"))
             Using answer As New Dialogs("OK"), frm As New lorlaVia_DangKyLopHocPhanTinChiChoNhieu()
