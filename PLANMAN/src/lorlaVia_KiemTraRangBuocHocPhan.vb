@@ -265,10 +265,10 @@ Public Class lorlaVia_KiemTraRangBuocHocPhan
     End Function
 
     ''' <summary>
-    ''' Returns the first matching score converted to Integer, or -1 when the course has no score
+    ''' Returns the first matching score as it is stored, or -1 when the course has no score
     ''' row.
     ''' </summary>
-    Private Function DiemMonRangBuoc(ByVal ID_mon_rb As Integer, ByVal dtDiem As DataTable) As Integer
+    Private Function DiemMonRangBuoc(ByVal ID_mon_rb As Integer, ByVal dtDiem As DataTable) As Double
         For i As Integer = 0 To dtDiem.Rows.Count - 1
             If dtDiem.Rows(i)("ID_mon") = ID_mon_rb Then
                 Return dtDiem.Rows(i)("TBCMH")
