@@ -308,7 +308,10 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoLopPhamVi
                         If tuan_ngat >= Tu_tuan_ And tuan_ngat < Den_tuan_ Then  'Tuần phải nằm trong phạm vi'
                             'Khi thay đổi ngày phải update lại tuần'
                             'Lấy DB, update xong sửa lại list phần trên'
-                            Dim suKienThayDoi As Su_kienModel = mListSuKien.Where(Function(x) x.ID = mID).FirstOrDefault()
+                            ' The focused row's session, whose weeks were read above; mID is cleared
+                            ' when the detail panel is hidden.
+                            Dim idThayDoi As Integer = grvSuKien.GetFocusedDataRow()("ID")
+                            Dim suKienThayDoi As Su_kienModel = mListSuKien.Where(Function(x) x.ID = idThayDoi).FirstOrDefault()
                             ' The changed session keeps its start and now ends at the split week.
                             ' Den_tuan_ was read before this overwrite and gives the new session
                             ' its end.

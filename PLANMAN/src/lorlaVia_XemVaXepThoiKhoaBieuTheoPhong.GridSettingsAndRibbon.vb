@@ -414,9 +414,10 @@ Partial Public Class lorlaVia_XemVaXepThoiKhoaBieuTheoPhong
                         ' The cut week must lie within the series' own range, from the start week
                         ' up to the week before the end week.
                         If Not (mTuan < TuTuan OrElse mTuan >= DenTuan) Then
-                            ' The series to cut is looked up by mID, not read from the focused
-                            ' row, so mID must already hold that session's ID.
-                            Dim skNgat As Su_kienModel = mListSuKien.Where(Function(x) x.ID = mID).FirstOrDefault()
+                            ' The series to cut is the focused row's, whose weeks were read above;
+                            ' mID is cleared when the detail grid is hidden.
+                            Dim idNgat As Integer = grvSuKien.GetFocusedDataRow()("ID")
+                            Dim skNgat As Su_kienModel = mListSuKien.Where(Function(x) x.ID = idNgat).FirstOrDefault()
                             skNgat.Den_tuan = mTuan
                             skNgat.Den_tuan_trong_dot = mTuan
                             ' The shortened original is saved and its week rows rebuilt before the

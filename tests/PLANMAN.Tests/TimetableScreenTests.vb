@@ -540,8 +540,8 @@ Public Class TimetableScreenTests
         End Try
     End Sub
 
-    ' Its split at the session's last week leaves nothing to split off and is refused; at week 2 the session keeps weeks 1-2
-    ' and a new one takes week 3.
+    ' Its split at the session's last week leaves nothing to split off and is refused; at week 2 (the detail grid shown, hidden
+    ' and shown again first) the session keeps weeks 1-2 and a new one takes week 3.
     <Fact>
     Public Sub XepLichTheoPhong_SplittingASessionAtItsLastWeekIsRefused()
         Dim ids = TimetableGridTests.MakePlan(2030)
@@ -561,6 +561,7 @@ Public Class TimetableScreenTests
                 frm.btnMnNgatSuKien.PerformClick()
                 Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
                 week = "2"
+                frm.tgHienThiLuoiSuKienChiTiet.Checked = True : frm.tgHienThiLuoiSuKienChiTiet.Checked = False : frm.tgHienThiLuoiSuKienChiTiet.Checked = True
                 frm.btnMnNgatSuKien.PerformClick()
                 Dim rows = Connect.SelectTable("SELECT Tu_tuan, Den_tuan FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY Tu_tuan").Rows.Cast(Of DataRow)()
                 Assert.Equal({"1-2", "3-3"}, rows.Select(Function(r) r(0) & "-" & r(1)))
@@ -826,8 +827,8 @@ Public Class TimetableScreenTests
         Return frm
     End Function
 
-    ' Its split at the session's last week leaves nothing to split off and is refused; at week 2 the session keeps weeks 1-2
-    ' and a new one takes week 3.
+    ' Its split at the session's last week leaves nothing to split off and is refused; at week 2 (the detail grid shown, hidden
+    ' and shown again first) the session keeps weeks 1-2 and a new one takes week 3.
     <Fact>
     Public Sub XepLichTheoPhamVi_SplittingASessionAtItsLastWeekIsRefused()
         Dim ids = TimetableGridTests.MakePlan(2030)
@@ -847,6 +848,7 @@ Public Class TimetableScreenTests
                 frm.btnMnNgatSuKien.PerformClick()
                 Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
                 week = "2"
+                frm.tgHienThiLuoiSuKienChiTiet.Checked = True : frm.tgHienThiLuoiSuKienChiTiet.Checked = False : frm.tgHienThiLuoiSuKienChiTiet.Checked = True
                 frm.btnMnNgatSuKien.PerformClick()
                 Dim rows = Connect.SelectTable("SELECT Tu_tuan, Den_tuan FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY Tu_tuan").Rows.Cast(Of DataRow)()
                 Assert.Equal({"1-2", "3-3"}, rows.Select(Function(r) r(0) & "-" & r(1)))
