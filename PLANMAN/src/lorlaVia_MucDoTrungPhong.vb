@@ -62,10 +62,10 @@ Public Class lorlaVia_MucDoTrungPhong
                         Dim mSiso_sub As Integer = 0
                         For Each mRow As DataRow In mDTTH.Rows
                             mSiso = mRow("Tong_so_sinhvien")
-                            ' A class matches when its ID_lops text contains ID_lop anywhere. A
-                            ' session covers period mTiet from Tiet through Tiet + So_tiet - 1, so
-                            ' Tiet 3 with So_tiet 3 covers 3, 4 and 5.
-                            Dim dr As DataRow() = mDTKeHoach.Select("ID_lops LIKE '%" & mRow("ID_lop") & "%' AND Thu = " & mThu & " AND (Tiet <= " & mTiet & " AND " & mTiet & " <=(Tiet + So_tiet -1))")
+                            ' A class matches when ID_lop is one of the comma-separated IDs in
+                            ' ID_lops. A session covers period mTiet from Tiet through Tiet + So_tiet - 1,
+                            ' so Tiet 3 with So_tiet 3 covers 3, 4 and 5.
+                            Dim dr As DataRow() = mDTKeHoach.Select("',' + ID_lops + ',' LIKE '%," & mRow("ID_lop") & ",%' AND Thu = " & mThu & " AND (Tiet <= " & mTiet & " AND " & mTiet & " <=(Tiet + So_tiet -1))")
                             If (dr.Length > 0) Then
                                 mSiso_sub += mRow("Tong_so_sinhvien_sub")
                             End If

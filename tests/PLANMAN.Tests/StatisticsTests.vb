@@ -500,12 +500,14 @@ Public Class StatisticsTests
     End Sub
 
     ' (dialog lorlaVia_MucDoTrungPhong, from 514's chart button) the share of a subject's retake students whose class has a
-    ' session at each period, counting only sessions inside the weeks picked: 12 of 40 in weeks 1-5 is 30 %.
+    ' session at each period, counting only sessions inside the weeks picked: 12 of 40 in weeks 1-5 is 30 %. A class whose
+    ' list holds an ID that only starts with the class's (weeks 1-5 on day 1) is not the class's.
     <Fact>
     Public Sub MucDoTrungPhong_ShowsThePercentOfStudentsWithASessionInThePickedWeeks()
         Dim ids = NewRegistrations()
         Connect.Execute("UPDATE PLAN_LopTinChi_TC SET ID_lops = N'" & ids(4) & "' WHERE ID_lop_tc = " & ids(3))
-        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & ids(3) & ", 0, 0, 3, 1, 5), (" & ids(3) & ", 1, 0, 3, 10, 15)")
+        Dim other = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, ID_lops, STT_lop, Huy_lop) VALUES (" & ids(2) & ", N'TK-KHAC', N'" & ids(4) & "1', 2, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan) VALUES (" & ids(3) & ", 0, 0, 3, 1, 5), (" & ids(3) & ", 1, 0, 3, 10, 15), (" & other & ", 1, 0, 3, 1, 5)")
         Connect.Execute("INSERT INTO PLAN_ThongKe_HocLaiCaiThien_TheoCoSo (ID_ky_dang_ky, ID_mon, Tong_so_sinhvien) VALUES (" & ids(0) & ", " & ids(1) & ", 40)")
         Connect.Execute("INSERT INTO PLAN_ThongKe_HocLaiCaiThien_TheoCoSo_SUB (ID_ky_dang_ky, ID_mon, ID_lop, So_sinh_vien_HL_N1, So_sinh_vien_HL_N2, So_sinh_vien_CaiThien1, So_sinh_vien_CaiThien2) VALUES (" & ids(0) & ", " & ids(1) & ", " & ids(4) & ", 12, 0, 0, 0)")
         Try
@@ -524,7 +526,8 @@ Public Class StatisticsTests
         Finally
             Connect.Execute("DELETE FROM PLAN_ThongKe_HocLaiCaiThien_TheoCoSo_SUB WHERE ID_ky_dang_ky = " & ids(0))
             Connect.Execute("DELETE FROM PLAN_ThongKe_HocLaiCaiThien_TheoCoSo WHERE ID_ky_dang_ky = " & ids(0))
-            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & ids(3))
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (" & ids(3) & ", " & other & ")")
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & other)
             DeleteRegistrations(ids)
         End Try
     End Sub
