@@ -170,9 +170,11 @@ labv:
                     ' 0. The holiday message in DoiTuan adds the 2 back.
                     Thu = Thu - 2
                     ' The previous weekday and period are kept so every "No" answer below can
-                    ' restore the session before leaving.
+                    ' restore the session, and the edited cell's old text, before leaving; a later
+                    ' edit of the other column then does not save the declined value.
                     Dim threuat = sk.Thu
                     Dim ttietat = sk.Tiet
+                    Dim oGoc As Object = If(e.Column.FieldName = "Thu", If(threuat < 0, "", If(threuat = 6, "CN", CStr(threuat + 2))), If(ttietat < 0, "", (ttietat + 1) & "-" & (ttietat + So_tiet)))
                     sk.Thu = CInt(Thu)
                     sk.Tiet = CInt(Tiet)
                     Dim kq As String = String.Empty
@@ -181,6 +183,7 @@ labv:
                         If DialogResult.No = MessageBox.Show(kq & ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) Then
                             sk.Thu = threuat
                             sk.Tiet = ttietat
+                            grvSuKien.GetDataRow(e.RowHandle)(e.Column.FieldName) = oGoc
                             Exit Sub
                         End If
                     End If
@@ -191,6 +194,7 @@ labv:
                             If DialogResult.No = MessageBox.Show("Lịch hiện tại trùng với lịch nghỉ toàn trường. Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
                                 sk.Thu = threuat
                                 sk.Tiet = ttietat
+                                grvSuKien.GetDataRow(e.RowHandle)(e.Column.FieldName) = oGoc
                                 Exit Sub
                             End If
                         End If
@@ -204,6 +208,7 @@ labv:
                             If DialogResult.No = MessageBox.Show(kq & ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
                                 sk.Thu = threuat
                                 sk.Tiet = ttietat
+                                grvSuKien.GetDataRow(e.RowHandle)(e.Column.FieldName) = oGoc
                                 Exit Sub
                             End If
                         End If
@@ -215,6 +220,7 @@ labv:
                             If DialogResult.No = MessageBox.Show(kq & ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) Then
                                 sk.Thu = threuat
                                 sk.Tiet = ttietat
+                                grvSuKien.GetDataRow(e.RowHandle)(e.Column.FieldName) = oGoc
                                 Exit Sub
                             End If
                         End If
@@ -223,6 +229,7 @@ labv:
                             If DialogResult.No = MessageBox.Show(kq & ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) Then
                                 sk.Thu = threuat
                                 sk.Tiet = ttietat
+                                grvSuKien.GetDataRow(e.RowHandle)(e.Column.FieldName) = oGoc
                                 Exit Sub
                             End If
                         End If

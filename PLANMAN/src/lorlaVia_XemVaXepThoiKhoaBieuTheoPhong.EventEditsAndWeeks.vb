@@ -160,9 +160,12 @@ finish:
                     Tiet = CDbl(Tiet.ToString.Split("-")(0)) - 1
                     Thu = Thu - 2
                     ' Kept so that answering No at any of the warnings below puts the model back
-                    ' to its old weekday and period.
+                    ' to its old weekday and period, and the edited cell back to its old text, as
+                    ' the list shows it, so that a later edit of the other column does not save
+                    ' the declined value.
                     Dim thuGoc As Integer = skRoot.Thu
                     Dim tietGoc As Integer = skRoot.Tiet
+                    Dim oGoc As Object = If(e.Column.FieldName = "Thu", If(thuGoc < 0, "", If(thuGoc = 6, "CN", CStr(thuGoc + 2))), If(tietGoc < 0, "", (tietGoc + 1) & "-" & (tietGoc + So_tiet)))
                     skRoot.Thu = Thu
                     skRoot.Tiet = Tiet
                     Dim tinhTrungTiet As String = String.Empty
@@ -174,6 +177,7 @@ finish:
                         If DialogResult.No = MessageBox.Show(tinhTrungTiet & ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) Then
                             skRoot.Thu = thuGoc
                             skRoot.Tiet = tietGoc
+                            grvSuKien.GetDataRow(e.RowHandle)(e.Column.FieldName) = oGoc
                             Exit Sub
                         End If
                     End If
@@ -183,6 +187,7 @@ finish:
                             If DialogResult.No = MessageBox.Show("Lịch hiện tại trùng với lịch nghỉ toàn trường. Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
                                 skRoot.Thu = thuGoc
                                 skRoot.Tiet = tietGoc
+                                grvSuKien.GetDataRow(e.RowHandle)(e.Column.FieldName) = oGoc
                                 Exit Sub
                             End If
                         End If
@@ -194,6 +199,7 @@ finish:
                             If DialogResult.No = MessageBox.Show(tinhTrungTiet & ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Question) Then
                                 skRoot.Thu = thuGoc
                                 skRoot.Tiet = tietGoc
+                                grvSuKien.GetDataRow(e.RowHandle)(e.Column.FieldName) = oGoc
                                 Exit Sub
                             End If
                         End If
@@ -206,6 +212,7 @@ finish:
                             If DialogResult.No = MessageBox.Show(tinhTrungTiet & ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) Then
                                 skRoot.Thu = thuGoc
                                 skRoot.Tiet = tietGoc
+                                grvSuKien.GetDataRow(e.RowHandle)(e.Column.FieldName) = oGoc
                                 Exit Sub
                             End If
                         End If
@@ -214,6 +221,7 @@ finish:
                             If DialogResult.No = MessageBox.Show(tinhTrungTiet & ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) Then
                                 skRoot.Thu = thuGoc
                                 skRoot.Tiet = tietGoc
+                                grvSuKien.GetDataRow(e.RowHandle)(e.Column.FieldName) = oGoc
                                 Exit Sub
                             End If
                         End If

@@ -861,7 +861,8 @@ Public Class TimetableScreenTests
 
     ' Its week or period-count edit refused for a clash (stretching week 1 to week 2, where its lecturer teaches another
     ' class at that time; 4 periods on week 1, whose Tuesday is a school holiday) leaves the session in memory as it was,
-    ' where the next save would take it from.
+    ' where the next save would take it from; a period edit declined at the holiday warning leaves the grid's period as it
+    ' was, where the next day edit takes it from.
     <Fact>
     Public Sub XepLichTheoPhamVi_ARefusedWeekOrPeriodChangeLeavesTheSessionAsItWas()
         Dim ids = TimetableGridTests.MakePlan(2030)
@@ -873,7 +874,11 @@ Public Class TimetableScreenTests
         Connect.Execute("UPDATE PLAN_SukiensTinChi_TC SET ID_phong = " & tc(4) & " WHERE ID_lop_tc = " & tc(3))
         Try
             Assert.True(Program.SignIn("admin"))
-            Using answer As New TimetableGridTests.Modals(), frm = OpenPhamVi(tc, ids(1), 2)
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = "No")
+                                                              If b IsNot Nothing Then b.PerformClick()
+                                                              Return b IsNot Nothing
+                                                          End Function), frm = OpenPhamVi(tc, ids(1), 2)
                 Dim sk = frm.grvSuKien
                 Dim s = frm.mListSuKien.Single(Function(x) x.ID_lop_tc = tc(3))
                 sk.SetRowCellValue(sk.FocusedRowHandle, "Den_tuan", 2)
@@ -881,6 +886,8 @@ Public Class TimetableScreenTests
                 sk.SetRowCellValue(sk.FocusedRowHandle, "So_tiet", 4)
                 Assert.Equal(3, s.So_tiet)
                 Assert.Equal(2, answer.Seen.Count)
+                sk.SetRowCellValue(sk.FocusedRowHandle, "Tiet", "2-4")
+                Assert.Equal("1-3", CStr(sk.GetRowCellValue(sk.FocusedRowHandle, "Tiet")))
             End Using
         Finally
             Connect.Execute("DELETE FROM PLAN_NgayNghiLe WHERE Ten_ngay_nghi_le = N'Nghỉ TKB'")
