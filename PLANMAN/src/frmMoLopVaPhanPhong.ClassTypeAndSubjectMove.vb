@@ -200,7 +200,7 @@ Partial Public Class frmMoLopVaPhanPhong
                     End If
 
                     Dim ID_mon As Integer = dtMon.Rows(0).Item("ID_mon")
-                    Dim So_hoc_trinh As Integer = dtMon.Rows(0).Item("So_hoc_trinh")
+                    Dim So_hoc_trinh As Double = dtMon.Rows(0).Item("So_hoc_trinh")
 
                     ' Shown only after the subject code passes validation. The Finally block
                     ' closes it on every exit path, and False keeps that call from throwing when

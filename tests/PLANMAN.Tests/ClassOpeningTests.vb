@@ -527,11 +527,12 @@ Public Class ClassOpeningTests
         End Try
     End Sub
     ' Chuyển lớp sang môn khác (typed subject code and periods) moves the ticked classes onto an offer of that subject
-    ' and writes the outcome of each class to a workbook.
+    ' with that subject's credits as the catalogue holds them (2.5 stays 2.5), and writes the outcome of each class to a
+    ' workbook.
     <Fact>
     Public Sub ChuyenLopSangMonKhac_MovesTheTickedClassesToTheTypedSubject()
         Dim d = Make()
-        Dim mon = CInt(Connect.ExecuteScalar("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TKB-MOI', N'Môn mới', 3) SELECT @@IDENTITY"))
+        Dim mon = CInt(Connect.ExecuteScalar("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (N'TKB-MOI', N'Môn mới', 2.5) SELECT @@IDENTITY"))
         Connect.Execute("UPDATE PLAN_MonTinChi_TC SET ID_co_so_dao_tao = 0 WHERE ID_mon_tc = " & d(1)(2))
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "G-ChuyenMon.xlsx")
         Dim seen As New List(Of String)
@@ -539,7 +540,7 @@ Public Class ClassOpeningTests
             Using answer As New TimetableGridTests.Modals(Typing(seen, New Queue(Of String)({"TKB-MOI", "15", "15"}), file)), frm = Open(d)
                 frm.btnChuyenCacLopTinChiSangMonKhac.PerformClick()
             End Using
-            Assert.Equal(mon & ":TKB-MOI:3:15:15:0", String.Join(":", Connect.SelectTable("SELECT m.ID_mon, m.Ky_hieu_lop_tc, m.So_tin_chi, m.Ly_thuyet, m.Thuc_hanh, m.Ky_dang_ky - " & d(1)(0) & " FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE l.ID_lop_tc = " & d(1)(3)).Rows(0).ItemArray))
+            Assert.Equal(mon & ":TKB-MOI:" & 2.5 & ":15:15:0", String.Join(":", Connect.SelectTable("SELECT m.ID_mon, m.Ky_hieu_lop_tc, m.So_tin_chi, m.Ly_thuyet, m.Thuc_hanh, m.Ky_dang_ky - " & d(1)(0) & " FROM PLAN_LopTinChi_TC l JOIN PLAN_MonTinChi_TC m ON m.ID_mon_tc = l.ID_mon_tc WHERE l.ID_lop_tc = " & d(1)(3)).Rows(0).ItemArray))
             Using book As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
                 Dim cells = book.Workbook.Worksheets.Single().Cells.Select(Function(c) c.Text).ToList()
                 Assert.Contains("TKB-TC.1", cells)
