@@ -115,7 +115,7 @@ Namespace ESS.Bussines
         End Function
 
         ' One row per subject, in the screen's column order: ID_dt (all programmes, hidden), STT, the subject, ID_mon (hidden).
-        Public Function ThongKeSoLieuDuBao_DangKySom(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, ID_chuyen_nganh As Object, Optional Ky_dang_ky As Object = 0) As DataTable
+        Public Function ThongKeSoLieuDuBao_DangKySom(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, ID_chuyen_nganh As Object, Ky_dang_ky As Object) As DataTable
             Dim dt As DataTable = DangKySomDs(Ps(ID_he, Tu_khoa, Den_khoa, ID_chuyen_nganh), Ky_dang_ky).DefaultView.ToTable(True, "ID_mon", "Ky_hieu", "Ten_mon", "So_hoc_trinh")
             dt.Columns.Add("ID_dt", GetType(Integer)).SetOrdinal(0)
             dt.Columns.Add("STT", GetType(Integer)).SetOrdinal(1)
@@ -123,7 +123,7 @@ Namespace ESS.Bussines
             Return dt
         End Function
 
-        Public Function ThongKeSoLieuDuBao_DangKySom_ChiTiet(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, ID_chuyen_nganh As Object, Optional Ky_dang_ky As Object = 0) As DataTable
+        Public Function ThongKeSoLieuDuBao_DangKySom_ChiTiet(ID_he As Object, Tu_khoa As Object, Den_khoa As Object, ID_chuyen_nganh As Object, Ky_dang_ky As Object) As DataTable
             Return DangKySomDs(Ps(ID_he, Tu_khoa, Den_khoa, ID_chuyen_nganh), Ky_dang_ky)
         End Function
 
