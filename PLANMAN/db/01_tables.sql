@@ -514,7 +514,7 @@ CREATE TABLE dbo.[MARK_DiemThanhPhan_TC] (
     [Hoc_ky_TP] INT,
     [ID_diem] INT,
     [ID_thanh_phan] INT,
-    [Ky_phu] BIT DEFAULT 0,
+    [Ky_phu] INT DEFAULT 0,
     [Nam_hoc_TP] NVARCHAR(200),
     [Nhom] INT,
     [Ty_le_nhom] FLOAT
@@ -528,7 +528,7 @@ CREATE TABLE dbo.[MARK_DiemThi_TC] (
     [Ghi_chu] NVARCHAR(500),
     [Hoc_ky_thi] INT,
     [ID_diem] INT,
-    [Ky_phu] BIT DEFAULT 0,
+    [Ky_phu] INT DEFAULT 0,
     [Lan_thi] INT,
     [Nam_hoc_thi] NVARCHAR(200),
     [TBCMH] FLOAT

@@ -436,6 +436,9 @@ Public Class ClassOpeningReportTests
     Public Sub MoLopVaPhanPhong_ChuyenDot_MovesTheTickedClassToTheChosenPeriod()
         Dim d = Make()
         Dim ky2 = CInt(Connect.ExecuteScalar("INSERT INTO PLAN_HocKyDangKy_TC (Hoc_ky, Nam_hoc, Dot, Tu_ngay, Den_ngay) VALUES (1, N'2031-2032', 2, '2031-10-01', '2031-10-20') SELECT @@IDENTITY"))
+        ' The student's exam score of period 1 of the same term, which moves with the class to period 2.
+        Dim diem = CInt(Connect.ExecuteScalar("INSERT INTO MARK_Diem_TC (ID_sv, ID_mon) VALUES (N'" & Sv & "', " & d(1)(1) & ") SELECT @@IDENTITY"))
+        Connect.Execute("INSERT INTO MARK_DiemThi_TC (ID_diem, Hoc_ky_thi, Nam_hoc_thi, Ky_phu) VALUES (" & diem & ", 1, N'2031-2032', 1)")
         Dim seen As New List(Of String)
         Try
             Using answer As New TimetableGridTests.Modals(Function(f)
@@ -456,7 +459,9 @@ Public Class ClassOpeningReportTests
             End Using
             Assert.Contains(seen, Function(x) x.EndsWith("Hoàn thành !!"))
             Assert.Equal(ky2, CInt(Connect.ExecuteScalar("SELECT Ky_dang_ky FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & d(1)(2))))
+            Assert.Equal(2, CInt(Connect.ExecuteScalar("SELECT Ky_phu FROM MARK_DiemThi_TC WHERE ID_diem = " & diem)))
         Finally
+            Connect.Execute("DELETE FROM MARK_DiemThi_TC WHERE ID_diem = " & diem & vbCrLf & "DELETE FROM MARK_Diem_TC WHERE ID_diem = " & diem)
             Drop(d)
             Connect.Execute("DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky2)
         End Try
