@@ -25,10 +25,10 @@ Public Class lorlaVia_ThietLapThamSoDiTruyen
             For Each row As DataRow In dt.Rows
                 Dim giaTri As Decimal
                 ' Rows whose value fails to parse in the current culture, empty cells included,
-                ' are skipped, so their operator edits are not saved either.
+                ' are skipped, so their operator and active-flag edits are not saved either.
                 If Not Decimal.TryParse(row("Gia_tri").ToString, giaTri) Then Continue For
                 ' Invariant culture writes 2.5, never 2,5, into the SQL.
-                Dim sql = "UPDATE Plan_ThamSoDiTruyen SET Toan_tu = N'" & row("Toan_tu").ToString.Replace("'", "''") & "', Gia_tri = " & giaTri.ToString(CultureInfo.InvariantCulture) & " WHERE ID = " & row("ID").ToString
+                Dim sql = "UPDATE Plan_ThamSoDiTruyen SET Toan_tu = N'" & row("Toan_tu").ToString.Replace("'", "''") & "', Gia_tri = " & giaTri.ToString(CultureInfo.InvariantCulture) & ", isActive = " & IIf(row("isActive").ToString = "True", 1, 0) & " WHERE ID = " & row("ID").ToString
                 ESSConnect.Connect.Execute(sql)
             Next
             MessageBox.Show("Cập nhật thành công", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)

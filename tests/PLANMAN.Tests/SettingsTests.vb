@@ -204,7 +204,9 @@ Public Class SettingsTests
             Using frm As New lorlaVia_ThietLapThamSoDiTruyen()
                 frm.Show()
                 EditAndSave(frm.grvDanhSach, ids(1), "Gia_tri", 2.5, frm.btnCapNhap)
+                EditAndSave(frm.grvDanhSach, ids(1), "isActive", True, frm.btnCapNhap)
             End Using
+            Assert.True(CBool(Connect.ExecuteScalar("SELECT isActive FROM Plan_ThamSoDiTruyen WHERE ID = " & ids(1))))
             Using frm As New lorlaVia_ThietLapThamSoDanhGiaThichNghi()
                 frm.Show()
                 EditAndSave(frm.grvDanhSach, ids(2), "Gia_tri", 2.5, frm.btnCapNhap)
