@@ -86,7 +86,7 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
 
             ' The self-join gives one row per student of the chosen class per class that student
             ' takes this term. isDemSinhVien and the overlap list look students up by b.ID_lop_tc.
-            ' Only the chosen class's registration (a) is filtered on Huy_dang_ky.
+            ' Both registrations (a and b) leave out cancelled ones (Huy_dang_ky).
             Dim dtSinhVien As DataTable = Connect.SelectTable(" SELECT DISTINCT a.ID_sv, f.Ma_sv, f.Ho_ten, b.ID_lop_tc, c.Ten_lop_hp" & _
                                                               " FROM STU_DanhSachLopTinChi a JOIN " & _
                                                               " STU_DanhSachLopTinChi b ON a.ID_sv = b.ID_sv JOIN " & _
@@ -94,7 +94,7 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
                                                               " PLAN_MonTinChi_TC d ON d.ID_mon_tc = c.ID_mon_tc JOIN " & _
                                                               " PLAN_HocKyDangKy_TC e ON e.Ky_dang_ky = d.Ky_dang_ky JOIN " & _
                                                               " STU_HoSoSinhVien f on f.ID_sv = b.ID_sv " & _
-                                                              " WHERE a.ID_lop_tc = " & mSk.ID_lop_tc & " And a.Huy_dang_ky = 0 And e.Hoc_ky = " & CInt(cmbHoc_ky.Text) & " And e.Nam_hoc = '" & cmbNam_hoc.Text.Replace("'", "''") & "' " & _
+                                                              " WHERE a.ID_lop_tc = " & mSk.ID_lop_tc & " And a.Huy_dang_ky = 0 And b.Huy_dang_ky = 0 And e.Hoc_ky = " & CInt(cmbHoc_ky.Text) & " And e.Nam_hoc = '" & cmbNam_hoc.Text.Replace("'", "''") & "' " & _
                                                               " ORDER BY a.ID_sv", False, CacheConnect.CacheExpiryTime.FiveMinutes)
 
             Dim Data As DataTable
@@ -117,12 +117,12 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
             Dim bl As Boolean = True
 
             ' Keeps only events of classes that share at least one student with the chosen class
-            ' in this term.
+            ' in this term, cancelled registrations left out on both sides.
             sql = sql & " AND (a.ID_lop_tc IN (SELECT DISTINCT x.ID_lop_tc FROM STU_DanhSachLopTinChi x JOIN " & _
                             " PLAN_LopTinChi_TC y On y.ID_lop_tc = x.ID_lop_tc JOIN " & _
                             " PLAN_MonTinChi_TC z ON z.ID_mon_tc = y.ID_mon_tc JOIN " & _
                             " PLAN_HocKyDangKy_TC w ON w.Ky_dang_ky = z.Ky_dang_ky " & _
-                            " WHERE x.ID_sv IN (SELECT ID_sv FROM STU_DanhSachLopTinChi WHERE ID_lop_tc IN (" & mSk.ID_lop_tc & ")) " & _
+                            " WHERE x.Huy_dang_ky = 0 AND x.ID_sv IN (SELECT ID_sv FROM STU_DanhSachLopTinChi WHERE Huy_dang_ky = 0 AND ID_lop_tc IN (" & mSk.ID_lop_tc & ")) " & _
                             " And w.Hoc_ky = " & CInt(cmbHoc_ky.Text) & " AND w.Nam_hoc = '" & cmbNam_hoc.Text.Replace("'", "''") & "')"
 
             If chkChieuGiaoVien.Checked Then
@@ -314,12 +314,15 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
             Dim col As Object = grvDanhSach.FocusedColumn.FieldName
             Dim row As Object = grvDanhSach.FocusedRowHandle
             If Not col.ToString().Contains("T_") Then Return
-            ' Only the focused cell is tested here; the following cells covered by So_tiet are
-            ' not.
-            If DirectCast(grvDanhSach.GetRowCellValue(row, col & "_show"), Boolean) = True Then
-                mdlMsg.Thongbao("Thời điểm này trùng, không cho phép xếp đè", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-                Return
-            End If
+            ' The focused cell and the following cells covered by So_tiet are tested, both for a
+            ' busy flag and for a "#" mark left by an earlier Thêm; a row past the last one reads
+            ' Nothing, which CBool takes as False.
+            For m = CInt(row) To CInt(row) + TongSoTietCoDinh - 1
+                If CBool(grvDanhSach.GetRowCellValue(m, col & "_show")) = True Or grvDanhSach.GetRowCellDisplayText(m, col) = "#" Then
+                    mdlMsg.Thongbao("Thời điểm này trùng, không cho phép xếp đè", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    Return
+                End If
+            Next
             Dim skAdd As Su_kienModel = mSk.Copy
             skAdd.Tu_tuan = txtTu_tuan.Value
             skAdd.Den_tuan = txtDen_tuan.Value
@@ -346,8 +349,8 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
             Dim dv As DataView = DirectCast(grvDanhSach.DataSource, DataView)
             ' Writes "#" into the focused cell and the next So_tiet - 1 rows of the same day,
             ' stopping at the last row. Example: row 4 with So_tiet 3 marks rows 4, 5 and 6. Only
-            ' the display text changes; T_n_show stays False, so the test at 948 still sees these
-            ' cells as free.
+            ' the display text changes; T_n_show stays False, and the test above refuses these
+            ' cells by their "#".
             For m = 0 To dv.Count - 1 Step 1
                 If m >= row Then
                     If (dem < TongSoTietCoDinh) Then
@@ -424,7 +427,7 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
                                                               " PLAN_MonTinChi_TC d ON d.ID_mon_tc = c.ID_mon_tc JOIN " & _
                                                               " PLAN_HocKyDangKy_TC e ON e.Ky_dang_ky = d.Ky_dang_ky JOIN " & _
                                                               " STU_HoSoSinhVien f on f.ID_sv = b.ID_sv " & _
-                                                              " WHERE a.ID_lop_tc = " & mSk.ID_lop_tc & " And a.Huy_dang_ky = 0 And e.Hoc_ky = " & CInt(cmbHoc_ky.Text) & " And e.Nam_hoc = '" & cmbNam_hoc.Text.Replace("'", "''") & "' " & _
+                                                              " WHERE a.ID_lop_tc = " & mSk.ID_lop_tc & " And a.Huy_dang_ky = 0 And b.Huy_dang_ky = 0 And e.Hoc_ky = " & CInt(cmbHoc_ky.Text) & " And e.Nam_hoc = '" & cmbNam_hoc.Text.Replace("'", "''") & "' " & _
                                                               " ORDER BY a.ID_sv", False, CacheConnect.CacheExpiryTime.FiveMinutes)
 
             Dim Data As DataTable
@@ -447,7 +450,7 @@ Public Class lorlaVia_KiemTraLichTrongTheoLopTinChi
                             " PLAN_LopTinChi_TC y On y.ID_lop_tc = x.ID_lop_tc JOIN " & _
                             " PLAN_MonTinChi_TC z ON z.ID_mon_tc = y.ID_mon_tc JOIN " & _
                             " PLAN_HocKyDangKy_TC w ON w.Ky_dang_ky = z.Ky_dang_ky " & _
-                            " WHERE x.ID_sv IN (SELECT ID_sv FROM STU_DanhSachLopTinChi WHERE ID_lop_tc IN (" & mSk.ID_lop_tc & ")) " & _
+                            " WHERE x.Huy_dang_ky = 0 AND x.ID_sv IN (SELECT ID_sv FROM STU_DanhSachLopTinChi WHERE Huy_dang_ky = 0 AND ID_lop_tc IN (" & mSk.ID_lop_tc & ")) " & _
                             " And w.Hoc_ky = " & CInt(cmbHoc_ky.Text) & " AND w.Nam_hoc = '" & cmbNam_hoc.Text.Replace("'", "''") & "')"
 
             If chkChieuGiaoVien.Checked Then

@@ -621,7 +621,9 @@ Public Class TimetableScreenTests
     End Sub
 
     ' "Kiểm tra lịch trống" of a session (lorlaVia_KiemTraLichTrongTheoLopTinChi, from the session list of screen 203) with the
-    ' lecturer's timetable added: the lecturer's session of another class in weeks 20-22 leaves its cells free in weeks 1-5.
+    ' lecturer's timetable added: the lecturer's session of another class in weeks 20-22 leaves its cells free in weeks 1-5, as
+    ' does a class the student cancelled; a 2-period slot is refused where its second period is busy, taken in the last period,
+    ' and refused there a second time (on its "#").
     <Fact>
     Public Sub KiemTraLichTrong_TheLecturersSessionOutsideTheWeeksChosenLeavesItsCellsFree()
         Dim year = Date.Today.Year + 4
@@ -633,19 +635,25 @@ Public Class TimetableScreenTests
         Dim tc1 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & mtc & ", N'KTL-01')")
         Dim tc2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp) VALUES (" & mtc & ", N'KTL-02')")
         Connect.Execute("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky) VALUES (N'KTL-SV', " & tc1 & ", 0)" & vbCrLf &
-                        "INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, ID_cb) VALUES (" & tc1 & ", 4, 6, 2, 1, 5, N'" & gv & "'), (" & tc2 & ", 2, 0, 3, 20, 22, N'" & gv & "')")
+                        "INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_tuan, Den_tuan, ID_cb) VALUES (" & tc1 & ", 4, 6, 2, 1, 5, N'" & gv & "'), (" & tc2 & ", 2, 0, 3, 20, 22, N'" & gv & "'), (" & tc2 & ", 0, 3, 1, 1, 5, NULL)" & vbCrLf &
+                        "INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, Huy_dang_ky) VALUES (N'KTL-SV', " & tc2 & ", 1)")
         Try
             Assert.True(Program.SignIn("admin"))
-            Dim sk As New ESS.Bussines.Su_kienModel With {.ID_lop_tc = tc1, .ID_cb = gv, .Tu_tuan = 1, .Den_tuan = 5, .Ten_lop_tc = "KTL-01"}
+            Dim sk As New ESS.Bussines.Su_kienModel With {.ID_lop_tc = tc1, .ID_cb = gv, .Tu_tuan = 1, .Den_tuan = 5, .Ten_lop_tc = "KTL-01", .So_tiet = 2}
             Using answer As New TimetableGridTests.Modals(), frm As New lorlaVia_KiemTraLichTrongTheoLopTinChi(sk, 2, namHoc)
                 frm.Show()
                 frm.chkChieuGiaoVien.Checked = True
                 frm.btnTai.PerformClick()
                 Dim grid = CType(frm.grcDanhSach.DataSource, DataTable)
-                Assert.Equal({True, False}, {CBool(grid.Rows(6)("T_4_show")), CBool(grid.Rows(0)("T_2_show"))})
+                Assert.Equal({True, False, False}, {CBool(grid.Rows(6)("T_4_show")), CBool(grid.Rows(0)("T_2_show")), CBool(grid.Rows(3)("T_0_show"))})
+                For Each thu In {4, 5, 5}
+                    frm.grvDanhSach.FocusedRowHandle = If(thu = 4, 5, 16) : frm.grvDanhSach.FocusedColumn = frm.grvDanhSach.Columns("T_" & thu)
+                    frm.btmThemSuKien.PerformClick()
+                Next
+                Assert.Equal({"5 16"}, frm.ListSkAdd.Select(Function(x) x.Thu & " " & x.Tiet))
             End Using
         Finally
-            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (" & tc1 & ", " & tc2 & ")" & vbCrLf & "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc = " & tc1 & vbCrLf &
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc IN (" & tc1 & ", " & tc2 & ")" & vbCrLf & "DELETE FROM STU_DanhSachLopTinChi WHERE ID_lop_tc IN (" & tc1 & ", " & tc2 & ")" & vbCrLf &
                             "DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc = " & mtc & vbCrLf & "DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & mtc & vbCrLf &
                             "DELETE FROM dmMonHoc WHERE ID_mon = " & mon & vbCrLf & "DELETE FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky = " & ky)
         End Try
