@@ -896,8 +896,8 @@ Public Class lorlaVia_ThoiKhoaBieuMain
                 Dim sSQL As String = "SELECT * FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky=" & mKy_dang_ky
                 dtFill = objDM_BLL.LoadDanhMuc(sSQL)
                 ' mTu_ngay and mDen_ngay are filled only here, and Lay_DenNgay and Lay_TuNgay read
-                ' them. Rows(0) assumes the term row exists; an empty result raises and is
-                ' swallowed.
+                ' them. Rows(0) assumes the term row exists; an empty result raises and the
+                ' Catch shows the error.
                 mTu_ngay = dtFill.Rows(0)("Tu_ngay")
                 mDen_ngay = dtFill.Rows(0)("Den_ngay")
 
@@ -910,7 +910,8 @@ Public Class lorlaVia_ThoiKhoaBieuMain
                 Dim cur_date As Date
                 For i As Integer = 0 To dv.Count - 1
                     Dim ID_lop_tc As Integer = CInt(dv(i)("ID_lop_tc"))
-                    If dv(i)("Tong_tiet").ToString <> "" Then
+                    ' A class with a blank or zero Tong_tiet has no weeks to plan and is skipped.
+                    If dv(i)("Tong_tiet").ToString <> "" AndAlso dv(i)("Tong_tiet") > 0 Then
                         ' So_tiet_tuan is Tong_tiet divided by 15, rounded up, with a floor of 2.
                         ' The number of teaching weeks is Tong_tiet divided by that, rounded up.
                         ' For 45 periods this gives 3 a week over 15 weeks. For 20, the remainder
@@ -926,9 +927,7 @@ Public Class lorlaVia_ThoiKhoaBieuMain
                         If TuanThu = 1 Then
                             TuanThu = 2
                         End If
-                        ' A Tong_tiet of 0 leaves TuanThu at 0, and the Mod by it raises. The
-                        ' empty Catch then ends the pass for all remaining classes with no message
-                        ' and no Reload.
+                        ' TuanThu is at least 2 here, as Tong_tiet is above 0.
                         sotuanchan = (dv(i)("Tong_tiet") Mod TuanThu)
                         tuangiang = CInt((dv(i)("Tong_tiet") - sotuanchan) / TuanThu)
                         If sotuanchan > 0 Then
@@ -949,7 +948,7 @@ Public Class lorlaVia_ThoiKhoaBieuMain
                 Thongbao("Xếp kế hoạch lớp  tự động thành công !", MsgBoxStyle.Information)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         End Try
     End Sub
 
@@ -1082,9 +1081,8 @@ Public Class lorlaVia_ThoiKhoaBieuMain
 #End Region
 #Region "Tao su kien"
     Private Sub btnTaoSK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnTaoSK.Click
-        ' The whole run sits in one Try with an empty Catch. The first row that fails, such as a
-        ' blank So_tiet_tuan at CInt, stops the run silently, and events already written stay in
-        ' the database.
+        ' The whole run sits in one Try. The first row that fails, such as on a database error,
+        ' stops the run with the error shown, and events already written stay in the database.
         Try
             Dim dv As DataView = CType(fg.DataSource, DataView)
             ' Works on a copy of the rows visible in the grid, so only the currently filtered
@@ -1094,10 +1092,10 @@ Public Class lorlaVia_ThoiKhoaBieuMain
             Dim dmBLL As New DanhMuc_Bussines()
             For i As Integer = 0 To dt.Rows.Count - 1
                 Dim idLopTC As Integer = CInt(dt.Rows(i)("ID_lop_tc"))
-                Dim soTiet_tuan As Integer = CInt(dt.Rows(i)("So_tiet_tuan"))
+                Dim soTiet_tuan As Integer = If(dt.Rows(i)("So_tiet_tuan").ToString.Trim <> "", CInt(dt.Rows(i)("So_tiet_tuan")), 0)
                 Dim soSK As Integer = 0
                 ' Events per week: 1 to 3 periods give 1, 4 to 6 give 2, and 7 or 8 give 3. Any
-                ' other value, including 0 or 9 and up, gives 0, and the class is skipped.
+                ' other value, including a blank, 0 or 9 and up, gives 0, and the class is skipped.
                 Select Case soTiet_tuan
                     Case 1, 2, 3
                         soSK = 1
@@ -1198,7 +1196,7 @@ Public Class lorlaVia_ThoiKhoaBieuMain
 
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         End Try
     End Sub
 #End Region

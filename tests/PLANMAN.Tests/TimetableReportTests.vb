@@ -429,15 +429,18 @@ Public Class TimetableReportTests
     Public Sub ThoiKhoaBieuTheoDot_MakesTheSessionsOfTheClassesPeriodsAWeek()
         Dim ids = TimetableGridTests.MakePlan(2030)
         Dim tc = TimetableScreenTests.MakeCreditClass(ids)
-        ' the class has 5 periods a week and no session: one of 2 periods and one of 3 are made over its dates
+        ' the class has 5 periods a week and no session: one of 2 periods and one of 3 are made over its dates;
+        ' a class listed before it with no periods a week set is passed over
         Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))
         Connect.Execute("UPDATE PLAN_LopTinChi_TC SET So_tiet_tuan = 5, Tu_ngay = '2030-09-03', Den_ngay = '2030-09-16' WHERE ID_lop_tc = " & tc(3))
+        Dim blank = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, Huy_lop) VALUES (" & tc(2) & ", N'TKB-TC.0', 0, 0)")
         Try
             Using frm = OpenPeriod(tc(0))
                 frm.btnTaoSK.PerformClick()
             End Using
             Assert.Equal({"-1.-1.2.03/09/2030", "-1.-1.3.03/09/2030"}, Connect.SelectTable("SELECT Thu, Tiet, So_tiet, Tu_ngay FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3) & " ORDER BY ID").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "." & r(1) & "." & r(2) & "." & CDate(r(3)).ToString("dd/MM/yyyy")))
         Finally
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & blank)
             TimetableScreenTests.DropCreditClass(tc)
             TimetableGridTests.DropPlan(ids)
         End Try
