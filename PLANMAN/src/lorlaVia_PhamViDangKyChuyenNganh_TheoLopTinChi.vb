@@ -176,6 +176,17 @@ Public Class lorlaVia_PhamViDangKyChuyenNganh_TheoLopTinChi
         If TreeViewChuyenNganh1.ID_chuyen_nganh > 0 Then
             Dim flagTrung As Boolean = False
             Dim dv As DataView = grvHocPhan.DataSource
+            ' The course view (optShowHP) has one row per course and no section columns. A ticked
+            ' course stands for all its sections: the sections are listed again and those of the
+            ' ticked courses are ticked.
+            If Not dv.Table.Columns.Contains("ID_lop_tc") Then
+                Dim dvMon As DataView = dv
+                trvLop_Select()
+                dv = grvHocPhan.DataSource
+                For i As Integer = 0 To dv.Count - 1
+                    dv(i)("Chon") = dvMon.Table.Select("Chon = True AND ID_mon_tc = " & dv(i)("ID_mon_tc")).Length > 0
+                Next
+            End If
             Dim sSQL As String = ""
             Dim clsDanhmuc As New DanhMuc_Bussines
             For i As Integer = 0 To dv.Count - 1
