@@ -478,9 +478,9 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
         If Not chkCheckDieuKienPhamVi.Checked Then Return False
         If sk.ID_lops.Count = 0 Then Return False 'Lớp tịn chỉ không có lớp học thì khỏi kiểm tra
         For iLop As Integer = 0 To sk.ID_lops.Count - 1
-            ' Only dates are compared here: any other session sharing a class id with overlapping
-            ' dates counts, whatever its weekday or period.
-            Dim listsu_kien As List(Of Su_kienModel) = mListSuKien.Where(Function(x) x.ID <> sk.ID And x.ID_lops.Contains(sk.ID_lops(iLop)) And x.isMonChung = False And x.isTrung = False And x.Tu_ngay <= Den_ngay And x.Den_ngay >= Tu_ngay).ToList()
+            ' Another session sharing a class id counts when it is on the same weekday, tiet falls
+            ' inside its periods and the dates overlap, as in the room check below.
+            Dim listsu_kien As List(Of Su_kienModel) = mListSuKien.Where(Function(x) x.ID <> sk.ID And x.ID_lops.Contains(sk.ID_lops(iLop)) And x.isMonChung = False And x.isTrung = False And x.Thu = thu And (x.Tiet <= tiet And tiet <= x.Tiet + x.So_tiet - 1) And x.Tu_ngay <= Den_ngay And x.Den_ngay >= Tu_ngay).ToList()
             If listsu_kien.Count > 0 Then Return True
         Next
         Return False

@@ -80,7 +80,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
     Private mTiet_bat_dau As Integer
     Private mTiet_ket_thuc As Integer
     Private mThu_bat_dau As Integer
-    Private mThu_ket_thuc As Integer
+    Private mThu_ket_thuc As Integer = 6
     Private mMinDate As DateTime
     Private mMaxDate As DateTime
     Private mMinWeek As Integer

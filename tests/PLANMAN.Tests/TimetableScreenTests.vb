@@ -717,7 +717,8 @@ Public Class TimetableScreenTests
     End Sub
 
     ' With "lọc hiển thị lịch của lớp tín chỉ - theo giai đoạn của sự kiện" on, the class's timetable shows its own sessions of
-    ' the chosen session's period, not those of another class of that period (here TKB-TC.2 on Thứ 2, periods 6-7).
+    ' the chosen session's period, not those of another class of that period (here TKB-TC.2 on Thứ 2, periods 6-7). The
+    ' timetable has every day to Chủ nhật.
     <Fact>
     Public Sub XepThoiKhoaBieuThuCong_TheClassPeriodFilterShowsOnlyTheClasssOwnSessions()
         Dim ids = TimetableGridTests.MakePlan(2030)
@@ -736,9 +737,12 @@ Public Class TimetableScreenTests
                 Dim v = frm.grvSuKien
                 v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
                 Dim cell = Function(tiet As String, col As String) CStr(CType(frm.grcTKB.DataSource, DataTable).Select("Tiet = '" & tiet & "'")(0)(col))
+                frm.chkCheckDieuKienPhamVi.Checked = True
                 frm.tsLocLichHienThiSuKienLopTinChiTheoGiaiDoanSuKien.Checked = True
                 Try
                     Assert.Equal({"#0", ""}, {cell("1", "Thu_0_show"), cell("6", "Thu_0_show")})
+                    ' with "Kiểm tra phạm vi" ticked, the shared class clashes at TKB-TC.2's periods only, not at period 4 nor on Chủ nhật
+                    Assert.Equal({"True", "False", "False"}, {cell("6", "Thu_0_checkphamvi"), cell("4", "Thu_0_checkphamvi"), cell("6", "Thu_6_checkphamvi")})
                 Finally
                     frm.tsLocLichHienThiSuKienLopTinChiTheoGiaiDoanSuKien.Checked = False
                 End Try
