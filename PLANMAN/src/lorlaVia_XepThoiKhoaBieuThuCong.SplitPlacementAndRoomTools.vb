@@ -109,6 +109,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
 
                 Dim id As Integer = dr.Item("ID")
                 Dim sk = mListSuKien.Where(Function(x) x.ID = id).FirstOrDefault()
+                Dim sk_goc = sk
 
                 If spEditSoTietTach.Value > 0 Then
                     ' This repeats the length check against the model's So_tiet, which is the
@@ -166,9 +167,11 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                                               ". Bạn có muốn tiếp tục ?", "Lưu ý",
                                               MessageBoxButtons.YesNo, MessageBoxIcon.Warning) Then
                             ' Answering No restores the previous slot on the in-memory session
-                            ' before leaving.
+                            ' before leaving; after a split it deletes the new part and gives the
+                            ' original its periods back.
                             sk.Thu = oldThu
                             sk.Tiet = oldtiet
+                            If spEditSoTietTach.Value > 0 Then mbllThoiKhoaBieu.bllSuKienTinChi.Delete(sk) : sk_goc.So_tiet += spEditSoTietTach.Value : mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(sk_goc, mNam_hoc)
                             Exit Sub
                         End If
                     End If
@@ -181,6 +184,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                                                   MessageBoxButtons.YesNo, MessageBoxIcon.Warning) Then
                                 sk.Thu = oldThu
                                 sk.Tiet = oldtiet
+                                If spEditSoTietTach.Value > 0 Then mbllThoiKhoaBieu.bllSuKienTinChi.Delete(sk) : sk_goc.So_tiet += spEditSoTietTach.Value : mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(sk_goc, mNam_hoc)
                                 Exit Sub
                             End If
                         End If

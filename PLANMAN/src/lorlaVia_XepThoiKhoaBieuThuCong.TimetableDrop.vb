@@ -128,6 +128,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                         'ok
                         Dim ID_su_kien As Integer = dtrDrag("ID")
                         Dim Su_kien_edit = mListSuKien.Where(Function(k) k.ID = ID_su_kien).FirstOrDefault
+                        Dim Su_kien_goc = Su_kien_edit
                         ''XỬ LÍ TÁCH TIẾT
                         If spEditSoTietTach.Value > 0 Then
                             If Su_kien_edit.So_tiet <= spEditSoTietTach.Value Then
@@ -173,7 +174,8 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                             Dim Tiet_cu As Integer = Su_kien_edit.Tiet
                             ' Thu and Tiet are set in advance so the range and teacher checks see
                             ' the target slot. Each "No" answer puts the old values back before
-                            ' returning.
+                            ' returning, and after a split deletes the new block and gives the
+                            ' original its periods back.
                             Su_kien_edit.Thu = TenCotDinhGia
                             Su_kien_edit.Tiet = Tiet
                             Dim sMessageTrungLichPhamvi As String = isTrungLichPhamViMessage(Su_kien_edit, TenCotDinhGia, Tiet)
@@ -181,6 +183,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                                 If Windows.Forms.DialogResult.No = MessageBox.Show(sMessageTrungLichPhamvi + ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) Then
                                     Su_kien_edit.Thu = Thu
                                     Su_kien_edit.Tiet = Tiet_cu
+                                    If spEditSoTietTach.Value > 0 Then mbllThoiKhoaBieu.bllSuKienTinChi.Delete(Su_kien_edit) : Su_kien_goc.So_tiet += spEditSoTietTach.Value : mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(Su_kien_goc, mNam_hoc)
                                     Return
                                 End If
                             End If
@@ -192,6 +195,7 @@ Partial Public Class lorlaVia_XepThoiKhoaBieuThuCong
                                     If Windows.Forms.DialogResult.No = MessageBox.Show(sMessageTrungLichGiaoVien + ". Bạn có muốn tiếp tục ?", "Lưu ý", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) Then
                                         Su_kien_edit.Thu = Thu
                                         Su_kien_edit.Tiet = Tiet_cu
+                                        If spEditSoTietTach.Value > 0 Then mbllThoiKhoaBieu.bllSuKienTinChi.Delete(Su_kien_edit) : Su_kien_goc.So_tiet += spEditSoTietTach.Value : mbllThoiKhoaBieu.bllSuKienTinChi.UpdateVALLALIN(Su_kien_goc, mNam_hoc)
                                         Return
                                     End If
                                 End If

@@ -718,7 +718,7 @@ Public Class TimetableScreenTests
 
     ' With "lọc hiển thị lịch của lớp tín chỉ - theo giai đoạn của sự kiện" on, the class's timetable shows its own sessions of
     ' the chosen session's period, not those of another class of that period (here TKB-TC.2 on Thứ 2, periods 6-7). The
-    ' timetable has every day to Chủ nhật.
+    ' timetable has every day to Chủ nhật, and a split declined at TKB-TC.2's clash is not stored.
     <Fact>
     Public Sub XepThoiKhoaBieuThuCong_TheClassPeriodFilterShowsOnlyTheClasssOwnSessions()
         Dim ids = TimetableGridTests.MakePlan(2030)
@@ -733,7 +733,11 @@ Public Class TimetableScreenTests
         Next
         Try
             Assert.True(Program.SignIn("admin"))
-            Using answer As New TimetableGridTests.Modals(), frm = OpenThuCong(tc, ids(1), 2)
+            Using answer As New TimetableGridTests.Modals(Function(f)
+                                                              Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = "No")
+                                                              If b IsNot Nothing Then b.PerformClick()
+                                                              Return b IsNot Nothing
+                                                          End Function), frm = OpenThuCong(tc, ids(1), 2)
                 Dim v = frm.grvSuKien
                 v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).Single(Function(i) CInt(v.GetRowCellValue(i, "ID_lop_tc")) = tc(3))
                 Dim cell = Function(tiet As String, col As String) CStr(CType(frm.grcTKB.DataSource, DataTable).Select("Tiet = '" & tiet & "'")(0)(col))
@@ -746,6 +750,15 @@ Public Class TimetableScreenTests
                 Finally
                     frm.tsLocLichHienThiSuKienLopTinChiTheoGiaiDoanSuKien.Checked = False
                 End Try
+                ' a one-period split dropped on TKB-TC.2's slot, declined at the class clash, leaves the session whole
+                frm.chkCheckDieuKienPhamVi.Checked = False
+                frm.spEditSoTietTach.Value = 1
+                Dim host = frm.grcTKB.Controls.OfType(Of DataGridView)().First()
+                Dim box = host.GetCellDisplayRectangle(host.Columns(frm.grvTKB.Columns("Thu_0_show").Name).Index, 5, False)
+                Dim pt = host.PointToScreen(New Point(box.X + 2, box.Y + 2))
+                GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.grcTKB,
+                    {New DragEventArgs(New DataObject(v.GetFocusedDataRow()), 0, pt.X, pt.Y, DragDropEffects.Move, DragDropEffects.Move)})
+                Assert.Equal("3", CStr(Connect.ExecuteScalar("SELECT STRING_AGG(CAST(So_tiet AS VARCHAR), ',') FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & tc(3))))
             End Using
         Finally
             Connect.Execute("DELETE FROM dmGioHoc WHERE ID >= " & gio)
