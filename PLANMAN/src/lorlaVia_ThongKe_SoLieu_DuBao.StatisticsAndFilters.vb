@@ -226,7 +226,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao
                     Exit Sub
                 End If
                 ' Quotes in the year text are doubled so it stays a single SQL literal.
-                Dim strsql As String = "SELECT ID, N'Đợt '+convert(nvarchar,Dot_dang_ky) AS Ten_dot_dk FROM PLAN_QUYDINH_HOCSOM WHERE ID_he=" & cmbID_he.SelectedValue & " AND Hoc_ky=" & Val(cmbHoc_ky.Text.Trim) & " AND Nam_hoc='" & cmbNam_hoc.Text.Trim.Replace("'", "''") & "'"
+                Dim strsql As String = "SELECT k.Ky_dang_ky, N'Đợt '+convert(nvarchar,q.Dot_dang_ky) AS Ten_dot_dk FROM PLAN_QUYDINH_HOCSOM q JOIN PLAN_HocKyDangKy_TC k ON k.Hoc_ky = q.Hoc_ky AND k.Nam_hoc = q.Nam_hoc AND k.Dot = q.Dot_dang_ky WHERE q.ID_he=" & cmbID_he.SelectedValue & " AND q.Hoc_ky=" & Val(cmbHoc_ky.Text.Trim) & " AND q.Nam_hoc='" & cmbNam_hoc.Text.Trim.Replace("'", "''") & "'"
                 dtTemp = clsDanhMuc.DanhMuc_Load(strsql)
                 FillCombo(cmbDot_dang_ky, dtTemp)
                 ' Loader is cleared while cmbID_khoa is refilled, so handlers gated on Loader do

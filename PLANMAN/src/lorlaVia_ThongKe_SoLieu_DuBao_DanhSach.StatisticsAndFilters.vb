@@ -178,7 +178,7 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
                 If cmbHoc_ky.Text.Trim <> "" Then
                     ' Apostrophes in the school year are doubled so it stays a single SQL string
                     ' literal.
-                    Dim stSQL As String = "SELECT ID, N'Đợt '+convert(nvarchar,Dot_dang_ky) AS Ten_dot_dk FROM PLAN_QUYDINH_HOCSOM WHERE ID_he=" & cmbID_he.SelectedValue & " AND Hoc_ky=" & CInt(cmbHoc_ky.Text.Trim) & " AND Nam_hoc='" & cmbNam_hoc.Text.Trim.Replace("'", "''") & "'"
+                    Dim stSQL As String = "SELECT k.Ky_dang_ky, N'Đợt '+convert(nvarchar,q.Dot_dang_ky) AS Ten_dot_dk FROM PLAN_QUYDINH_HOCSOM q JOIN PLAN_HocKyDangKy_TC k ON k.Hoc_ky = q.Hoc_ky AND k.Nam_hoc = q.Nam_hoc AND k.Dot = q.Dot_dang_ky WHERE q.ID_he=" & cmbID_he.SelectedValue & " AND q.Hoc_ky=" & CInt(cmbHoc_ky.Text.Trim) & " AND q.Nam_hoc='" & cmbNam_hoc.Text.Trim.Replace("'", "''") & "'"
                     dt = clsDanhMuc.DanhMuc_Load(stSQL)
                     FillCombo(cmbDot_dang_ky, dt)
                 End If
@@ -318,9 +318,9 @@ Partial Public Class lorlaVia_ThongKe_SoLieu_DuBao_DanhSach
         End Try
     End Sub
     ''' <summary>
-    ''' cmbID_he_SelectedIndexChanged fills the same round list from PLAN_QUYDINH_HOCSOM using its
-    ''' ID column. Whichever event ran last decides what cmbDot_dang_ky.SelectedValue holds when it
-    ''' is later used as Ky_dang_ky.
+    ''' cmbID_he_SelectedIndexChanged fills the same round list with the rounds that have an
+    ''' early-registration rule (PLAN_QUYDINH_HOCSOM) for the program, also keeping Ky_dang_ky.
+    ''' Whichever event ran last decides which rounds the list shows.
     ''' </summary>
     Private Sub cmbHoc_ky_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbHoc_ky.SelectedIndexChanged, cmbNam_hoc.SelectedIndexChanged
         Try

@@ -458,6 +458,7 @@ Public Class StatisticsTests
         Connect.Execute("UPDATE dmMonHoc SET ID_bm = " & idBm & " WHERE ID_mon = " & ids(1))
         Connect.Execute("UPDATE STU_Lop SET ID_dt = 9904, Nien_khoa = N'" & NamHoc & "', Lop_chuyen_nganh = 1 WHERE ID_lop = " & ids(4))
         Connect.Execute("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh, Ly_thuyet, Thuc_hanh) VALUES (9904, " & ids(1) & ", 1, 3, 30, 15)")
+        Dim rule = NewId("INSERT INTO PLAN_QUYDINH_HOCSOM (ID_he, Hoc_ky, Nam_hoc, Dot_dang_ky) VALUES (" & ids(6) & ", 1, N'" & NamHoc & "', 1)")
         Dim pick = Sub(he As ComboBox, nam As ComboBox, ky As ComboBox, dot As ComboBox, tu As ComboBox, den As ComboBox)
                        ' the only level is chosen as the screen opens: the cohorts are read when it is chosen again
                        he.SelectedIndex = -1
@@ -465,6 +466,9 @@ Public Class StatisticsTests
                        nam.SelectedValue = Year
                        ky.SelectedValue = 2
                        ky.SelectedValue = 1
+                       ' the level chosen again after the term lists the rounds of its early-registration rule
+                       he.SelectedIndex = -1
+                       he.SelectedValue = ids(6)
                        dot.SelectedValue = ids(0)
                        tu.SelectedValue = 45
                        den.SelectedValue = 45
@@ -494,6 +498,7 @@ Public Class StatisticsTests
         Finally
             Connect.Execute("DELETE FROM PLAN_ThongKeSoLieuDuBao_Duỵet WHERE Ky_dang_ky = " & ids(0))
             Connect.Execute("DELETE FROM PLAN_ChuongTrinhDaoTaoChiTiet WHERE ID_dt = 9904")
+            Connect.Execute("DELETE FROM PLAN_QUYDINH_HOCSOM WHERE ID = " & rule)
             Connect.Execute("DELETE FROM dmBoMon WHERE ID_bm = " & idBm)
             DeleteRegistrations(ids)
         End Try
