@@ -395,14 +395,15 @@ NhuTDanhYeuTh116: 'nhảy đến đây và chọn phòng lại
                                 'Kiểm tra thỏa mãn phòng với lịch sử kiện thi
                                 Dim mKiemTraPhuHopPhong As DataRow()
                                 ' An event occupies Tiet..Tiet+So_tiet-1 on weekday Thu between
-                                ' Tu_ngay and Den_ngay. Only the start period is tested. Example:
-                                ' Tiet 1, So_tiet 3 covers periods 1 to 3, so Tu_tiet 3 clashes
-                                ' and 4 does not.
+                                ' Tu_ngay and Den_ngay. Only the start period is tested, as Tu_tiet
+                                ' - 1 (the grid shows Tu_tiet one higher than the stored, zero-based
+                                ' Tiet). Example: Tiet 1, So_tiet 3 covers Tiet 1 to 3, so Tu_tiet
+                                ' 4 clashes and 5 does not.
                                 If daynumberFinal >= 0 Then
-                                    mKiemTraPhuHopPhong = mSuKien.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# >= Tu_ngay AND #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# <= Den_ngay AND ID_phong = " & rDangXepIDPhong & " AND " & rDanhsachMonThi("Tu_tiet") & " >= Tiet AND " & rDanhsachMonThi("Tu_tiet") & " <= (Tiet + So_tiet -1) AND Thu = " & daynumberFinal)
+                                    mKiemTraPhuHopPhong = mSuKien.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# >= Tu_ngay AND #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# <= Den_ngay AND ID_phong = " & rDangXepIDPhong & " AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " >= Tiet AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " <= (Tiet + So_tiet -1) AND Thu = " & daynumberFinal)
 
                                 Else
-                                    mKiemTraPhuHopPhong = mSuKien.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# >= Tu_ngay AND #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# <= Den_ngay AND ID_phong = " & rDangXepIDPhong & " AND " & rDanhsachMonThi("Tu_tiet") & " >= Tiet AND " & rDanhsachMonThi("Tu_tiet") & " <= (Tiet + So_tiet -1)")
+                                    mKiemTraPhuHopPhong = mSuKien.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# >= Tu_ngay AND #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# <= Den_ngay AND ID_phong = " & rDangXepIDPhong & " AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " >= Tiet AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " <= (Tiet + So_tiet -1)")
                                 End If
 
                                 If mKiemTraPhuHopPhong.Length > 0 Then
@@ -500,7 +501,7 @@ nhayTimGiaoVien1602CheckRandom:
                             If daynumberFinal >= 0 Then
                                 ' Tests Tu_tiet - 1 against the event's periods, as the
                                 ' planned-list filter does. Example: a group starting at period 4
-                                ' is checked at 3. The room check at 351 uses Tu_tiet itself.
+                                ' is checked at 3. The room check above does the same.
                                 mThoaManGiaoVien1VoiLS = mSuKien.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# >= Tu_ngay AND #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# <= Den_ngay AND ID_cb = '" & idGiaoVien1 & "' AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " >= Tiet AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " <= (Tiet + So_tiet -1) AND Thu = " & daynumberFinal)
                             Else
                                 mThoaManGiaoVien1VoiLS = mSuKien.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# >= Tu_ngay AND #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# <= Den_ngay AND ID_cb = '" & idGiaoVien1 & "' AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " >= Tiet AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " <= (Tiet + So_tiet -1)")
@@ -827,12 +828,11 @@ NhuTDbanxTh216:
                                 ''Tiếp tục kiểm tra giáo viên phù hợp với ngày tiết đang sếp
                                 Dim mThoaManGiaoVienVoiLS As DataRow()
                                 If daynumberFinal >= 0 Then
-                                    ' This fallback for invigilator 2 tests Tu_tiet itself against
-                                    ' the event periods, not Tu_tiet - 1 as the other invigilator
-                                    ' checks do.
-                                    mThoaManGiaoVienVoiLS = mSuKien.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# >= Tu_ngay AND #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# <= Den_ngay AND ID_cb = '" & idGiaoVien2gvgv & "' AND " & rDanhsachMonThi("Tu_tiet") & " >= Tiet AND " & rDanhsachMonThi("Tu_tiet") & " <= (Tiet + So_tiet -1) AND Thu = " & daynumberFinal)
+                                    ' This fallback for invigilator 2 tests Tu_tiet - 1 against
+                                    ' the event periods, as the other invigilator checks do.
+                                    mThoaManGiaoVienVoiLS = mSuKien.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# >= Tu_ngay AND #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# <= Den_ngay AND ID_cb = '" & idGiaoVien2gvgv & "' AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " >= Tiet AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " <= (Tiet + So_tiet -1) AND Thu = " & daynumberFinal)
                                 Else
-                                    mThoaManGiaoVienVoiLS = mSuKien.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# >= Tu_ngay AND #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# <= Den_ngay AND ID_cb = '" & idGiaoVien2gvgv & "' AND " & rDanhsachMonThi("Tu_tiet") & " >= Tiet AND " & rDanhsachMonThi("Tu_tiet") & " <= (Tiet + So_tiet -1)")
+                                    mThoaManGiaoVienVoiLS = mSuKien.Select(" #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# >= Tu_ngay AND #" & CDate(rDanhsachMonThi("Ngay_thi")).ToString("yyyy/MM/dd") & "# <= Den_ngay AND ID_cb = '" & idGiaoVien2gvgv & "' AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " >= Tiet AND " & (CInt(rDanhsachMonThi("Tu_tiet")) - 1) & " <= (Tiet + So_tiet -1)")
                                 End If
 
 

@@ -324,10 +324,13 @@ Public Class ExamScheduleReportTests
 
     ''' <summary>Gives the round a second course B of the same scope, in room P 2 (on the round's day from period presetB
     ''' when given, else unscheduled), moves course A's two-period exam to start at period startA, and runs the automatic
-    ''' scheduling on B alone, B's start allowed only at period allowed; returns B's row in the schedule it shows.</summary>
-    Private Shared Function XepTuDongB(startA As Integer, presetB As Integer, allowed As String) As DataRow
+    ''' scheduling on B alone, B's start allowed only at period allowed; returns B's row in the schedule it shows. With
+    ''' lesson, room XLT-101 holds a one-period class session on the round's day at period lesson.</summary>
+    Private Shared Function XepTuDongB(startA As Integer, presetB As Integer, allowed As String, Optional lesson As Integer = 0) As DataRow
         Dim d = NewRound(0)
         Dim monB = NewId("INSERT INTO dmMonHoc (Ky_hieu, Ten_mon, ID_bm) VALUES (N'XLT02', N'Môn B', " & d("dmBoMon") & ")")
+        If lesson > 0 Then Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, ID_phong, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (" & d("PLAN_LopTinChi_TC") & ", " & d("dmPhongHoc") & ", " &
+                                           mdlCommon.ConvertDateToInteger(CDate(Ngay)) & ", " & (lesson - 1) & ", 1, '" & Ngay & "', '" & Ngay & "')")
         Try
             Dim dot = d("TCT_DotThi"), pv = d("dmMonHoc") & "," & monB
             Connect.Execute("INSERT INTO TCT_DotThi_DuKienMoPhong (ID_dot_thi, ID_mons, [Group], ID_thanh_phan_thi, isGen) VALUES (" & dot & ", N'" & monB & "', 1, 0, 1)")
@@ -359,6 +362,7 @@ Public Class ExamScheduleReportTests
                 Return shown.Select("ID_dot_thi_phong = " & idB).Single()
             End Using
         Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & d("PLAN_LopTinChi_TC"))
             DeleteRound(d)
             Connect.Execute("DELETE FROM dmMonHoc WHERE ID_mon = " & monB)
         End Try
@@ -372,6 +376,8 @@ Public Class ExamScheduleReportTests
         ' B, set for periods 1-2, does not get A's room while A holds it 2-3, but does when A holds it 3-4
         Assert.Equal("", XepTuDongB(2, 1, "1")("So_phong").ToString())
         Assert.Equal("XLT-101", XepTuDongB(3, 1, "1")("So_phong").ToString())
+        ' nor a room while a class is taught in it at B's first period
+        Assert.Equal("", XepTuDongB(3, 1, "1", 1)("So_phong").ToString())
     End Sub
 
     <Fact>
