@@ -107,8 +107,8 @@ OutFor:
             Dim sp = 0
             ' sp runs in dt_Tui.DefaultView order, so codes are consecutive in bagging order. In
             ' the multi-bag case dt_Tui has no sort, so this is insertion order. For Tien_to "A",
-            ' So_phach_tu 1 and width 3, the codes are A001, A002, and so on. A row whose update
-            ' throws leaves sp unchanged, so the next row takes its code.
+            ' So_phach_tu 1 and width 3, the codes are A001, A002, and so on. An update that
+            ' throws stops the run and goes to the caller, which shows the error.
             For i = 0 To dt_Tui.DefaultView.Count - 1
                 Try
                     ' dsTui_da_dong is ByRef. New distinct bag numbers are appended to whatever
@@ -124,7 +124,7 @@ OutFor:
                     sp = sp + 1
 
                 Catch ex As Exception
-
+                    Throw ex
                 End Try
             Next
 
