@@ -220,7 +220,7 @@ WHERE a.ID_xep_tkb = " & luDot.EditValue & vbCrLf &
             Next
             MessageBox.Show("Hoàn thành!!", "Xác nhận", MessageBoxButtons.OK, MessageBoxIcon.Question)
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         Finally
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
         End Try
@@ -251,7 +251,7 @@ WHERE a.ID_xep_tkb = " & luDot.EditValue & vbCrLf &
             Call LoadData()
             MessageBox.Show("Hoàn thành", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         Finally
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
         End Try
@@ -282,7 +282,7 @@ WHERE a.ID_xep_tkb = " & luDot.EditValue & vbCrLf &
             Call LoadData()
             MessageBox.Show("Hoàn thành", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         Finally
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
         End Try
@@ -313,7 +313,7 @@ WHERE a.ID_xep_tkb = " & luDot.EditValue & vbCrLf &
             Call LoadData()
             MessageBox.Show("Hoàn thành", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         Finally
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
         End Try
@@ -369,7 +369,7 @@ WHERE a.ID_xep_tkb = " & luDot.EditValue & vbCrLf &
             Next
             MessageBox.Show("Hoàn thành!!", "Xác nhận", MessageBoxButtons.OK, MessageBoxIcon.Question)
         Catch ex As Exception
-
+            Thongbao(ex.Message)
         Finally
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
         End Try
