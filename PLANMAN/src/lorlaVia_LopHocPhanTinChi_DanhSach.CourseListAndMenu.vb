@@ -190,7 +190,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
     End Sub
 
     ''' <summary>
-    ''' Only locks. Passing False leaves the current ReadOnly settings as they are.
+    ''' Locks every column; passing False unlocks them again.
     ''' </summary>
     Private Sub KhoaDuLieu_LopTH(Locked As Boolean)
         Try
@@ -202,6 +202,10 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 Next
 
 
+            Else
+                For i As Integer = 0 To grvLopTinChiTH_List.Columns.Count - 1
+                    grvLopTinChiTH_List.Columns(i).OptionsColumn.ReadOnly = False
+                Next
             End If
 
 
@@ -211,7 +215,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
     End Sub
 
     ''' <summary>
-    ''' Only locks. Passing False leaves the current ReadOnly settings as they are.
+    ''' Locks every column; passing False unlocks them again.
     ''' </summary>
     Private Sub KhoaDuLieu_LopLT(Locked As Boolean)
         Try
@@ -223,6 +227,10 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 Next
 
 
+            Else
+                For i As Integer = 0 To grvLopTinChiLT_List.Columns.Count - 1
+                    grvLopTinChiLT_List.Columns(i).OptionsColumn.ReadOnly = False
+                Next
             End If
 
 
@@ -342,9 +350,12 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
 
 
 
-                    ' A locked module makes every theory-section column read-only.
-                    If grvHocPhanTC.GetFocusedDataRow("Locked") = 1 Then
+                    ' A locked module makes every theory-section column read-only; any other module
+                    ' makes them editable again.
+                    If grvHocPhanTC.GetFocusedDataRow("Locked") = True Then
                         KhoaDuLieu_LopLT(True)
+                    Else
+                        KhoaDuLieu_LopLT(False)
                     End If
 
 
@@ -388,6 +399,8 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                     ' The lock is read from the focused module, not from the section row.
                     If grvHocPhanTC.GetFocusedDataRow("Locked") = True Then
                         KhoaDuLieu_LopTH(True)
+                    Else
+                        KhoaDuLieu_LopTH(False)
                     End If
                 Else
                     grcLopTinChiTH_List.DataSource = Nothing

@@ -208,7 +208,8 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         ' Only edits from the third visible column onward reach the schedule; the leading columns
         ' are not sent to the timetable.
         If e.Column.VisibleIndex >= 2 And grvLopTinChiLT_List.FocusedRowHandle >= 0 Then
-            lRowHandle = grvLopTinChiLT_List.FocusedRowHandle
+            ' The row's index in the DataView, which a sorted or filtered grid's row handle is not.
+            lRowHandle = grvLopTinChiLT_List.GetDataSourceRowIndex(grvLopTinChiLT_List.FocusedRowHandle)
             idx_sk = db(lRowHandle).Item("idx_sk")
             If db(lRowHandle).Item("CaID").ToString <> "" Then
                 Ca = db(lRowHandle).Item("CaID")
@@ -235,8 +236,8 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 If Ca = 2 Then So_tiet_ca_TC = 5
 
                 ' A chosen shift forces a fixed five-period block (1-5, 6-10 or 11-15) over
-                ' whatever was typed. The local Tu_tiet was taken before this reset, while
-                ' Den_tiet is read back from the row after it.
+                ' whatever was typed. Tu_tiet and Den_tiet are both read back from the row after
+                ' it, so the block the grid shows is what is checked and saved.
                 If Ca = 0 Then
                     db(lRowHandle).Item("Tu_tiet") = 1
                     db(lRowHandle).Item("Den_tiet") = 5
@@ -249,6 +250,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                     db(lRowHandle).Item("Tu_tiet") = 11
                     db(lRowHandle).Item("Den_tiet") = 15
                 End If
+                Tu_tiet = db(lRowHandle).Item("Tu_tiet") - 1
             Else
                 ' With a day but no start period, the class starts at zero-based period 0 and
                 ' takes its shift from the second row of dtCaHoc.
@@ -326,7 +328,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         ' Here the focused column decides, not e.Column. Only edits from the fourth visible column
         ' onward reach the schedule.
         If grvLopTinChiTH_List.FocusedRowHandle >= 0 AndAlso grvLopTinChiTH_List.FocusedColumn.VisibleIndex >= 3 Then
-            lRowHandle = grvLopTinChiTH_List.FocusedRowHandle
+            lRowHandle = grvLopTinChiTH_List.GetDataSourceRowIndex(grvLopTinChiTH_List.FocusedRowHandle)
             idx_sk = db(lRowHandle).Item("idx_sk")
             If db(lRowHandle).Item("CaID").ToString <> "" Then
                 Ca = db(lRowHandle).Item("CaID")
@@ -451,8 +453,8 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 lueCaHocTH.DataSource = dtCaHoc.DefaultView
                 lueGiaoVienTH.DataSource = dtGiangVien.DefaultView
                 luePhongHocTH.DataSource = dtPhongHoc.DefaultView
-                ' A locked course makes the practice group grid read-only.
-                If grvHocPhanTC.GetFocusedDataRow().Item("Locked") = True Then KhoaDuLieu_LopTH(True)
+                ' A locked course makes the practice group grid read-only; any other course unlocks it.
+                If grvHocPhanTC.GetFocusedDataRow().Item("Locked") = True Then KhoaDuLieu_LopTH(True) Else KhoaDuLieu_LopTH(False)
             Else
                 ' With no lecture class focused, the practice grid is emptied.
                 grcLopTinChiTH_List.DataSource = Nothing
@@ -493,8 +495,8 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 luePhongHoc.DataSource = dtPhongHoc.DefaultView
                 lueGiaoVien.DataSource = dtGiangVien.DefaultView
 
-                ' A locked course makes the lecture class grid read-only.
-                If grvHocPhanTC.GetFocusedDataRow().Item("Locked") = 1 Then KhoaDuLieu_LopLT(True)
+                ' A locked course makes the lecture class grid read-only; any other course unlocks it.
+                If grvHocPhanTC.GetFocusedDataRow().Item("Locked") = True Then KhoaDuLieu_LopLT(True) Else KhoaDuLieu_LopLT(False)
             Else
                 ' With no course focused, the lecture grid is emptied and the captions lose the
                 ' course name.

@@ -132,6 +132,64 @@ Public Class TimetableClashTests
         End Try
     End Sub
 
+    ' Both class grids sorted by class number, last first: a day typed on the first row is saved to that row's session (B,
+    ' and a second practice group A2), and a start period typed on a row in a shift is saved as the block the grid shows.
+    <Fact>
+    Public Sub SessionsEditedInSortedGrids_AreSavedToTheirOwnRows_AsTheShiftsBlock()
+        Dim k = MakePeriod()
+        Dim a2 = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop, So_tiet_tuan) VALUES (" & k("montc") & ", N'TC-A2', 2, 1, " & k("A") & ", 0, 3)")
+        Dim skA2 = NewId("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Ca_hoc) VALUES (" & a2 & ", 3, 0, 3, 0)")
+        Try
+            Using frm = OpenPeriod(), answer As New Dialogs("OK")
+                frm.colSTT_lop.SortOrder = DevExpress.Data.ColumnSortOrder.Descending
+                frm.colSTT.SortOrder = DevExpress.Data.ColumnSortOrder.Descending
+                frm.grvLopTinChiLT_List.FocusedRowHandle = 1
+                frm.grvLopTinChiLT_List.SelectRow(1)
+                For Each e In {New With {.v = frm.grvLopTinChiLT_List, .thu = frm.colThu, .tiet = frm.colTu_tiet}, New With {.v = frm.grvLopTinChiTH_List, .thu = frm.colThu1, .tiet = frm.colTu_tiet1}}
+                    e.v.FocusedRowHandle = 0
+                    e.v.FocusedColumn = e.thu
+                    e.v.SetRowCellValue(0, e.thu, 6)
+                Next
+                frm.grvLopTinChiLT_List.FocusedColumn = frm.colTu_tiet
+                frm.grvLopTinChiLT_List.SetRowCellValue(0, frm.colTu_tiet, 3)
+            End Using
+            Assert.Equal("4 0 5", String.Join(" ", Connect.SelectTable("SELECT Thu, Tiet, So_tiet FROM PLAN_SukiensTinChi_TC WHERE ID = " & k("skB")).Rows(0).ItemArray))
+            Assert.Equal(4, CInt(Connect.ExecuteScalar("SELECT Thu FROM PLAN_SukiensTinChi_TC WHERE ID = " & skA2)))
+        Finally
+            Remove(k)
+        End Try
+    End Sub
+
+    ' A locked subject makes the grids of its classes read-only; the next subject focused, not locked, can be edited again.
+    <Fact>
+    Public Sub LockedSubject_LocksItsClassGrids_TheNextSubjectsAreEditable()
+        Dim k = MakePeriod()
+        Connect.Execute("UPDATE PLAN_MonTinChi_TC SET Locked = 1 WHERE ID_mon_tc = " & k("montc"))
+        Dim m2 = NewId("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_tin_chi, Ky_hieu_lop_tc) VALUES (" & k("ky") & ", " & k("mon") & ", 3, N'TC-M2')")
+        Connect.Execute("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa, ID_nganh, ID_chuyen_nganh) VALUES (" & m2 & ", " & k("he") & ", 2099, 0, 0, 0)")
+        Dim c = NewId("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, Ten_lop_hp, STT_lop, isThuc_hanh, ID_lop_lt, Huy_lop) VALUES (" & m2 & ", N'TC-C', 1, 0, 0, 0)")
+        Connect.Execute("INSERT INTO PLAN_SukiensTinChi_TC (ID_lop_tc, Thu, Tiet, So_tiet, Ca_hoc) VALUES (" & c & ", -1, 0, 3, 0)")
+        Try
+            Using frm = OpenPeriod()
+                Dim v = frm.grvHocPhanTC
+                For Each id In {k("montc"), m2}
+                    Dim h = Enumerable.Range(0, v.RowCount).First(Function(i) CInt(v.GetRowCellValue(i, "ID_mon_tc")) = id)
+                    v.FocusedRowHandle = h
+                    v.SelectRow(h)
+                    frm.grvLopTinChiLT_List.FocusedRowHandle = 0
+                    frm.grvLopTinChiLT_List.SelectRow(0)
+                    Assert.Equal({id <> m2, id <> m2}, {frm.colThu.OptionsColumn.ReadOnly, frm.colThu1.OptionsColumn.ReadOnly})
+                Next
+            End Using
+        Finally
+            Connect.Execute("DELETE FROM PLAN_SukiensTinChi_TC WHERE ID_lop_tc = " & c)
+            Connect.Execute("DELETE FROM PLAN_LopTinChi_TC WHERE ID_lop_tc = " & c)
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & m2)
+            Connect.Execute("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & m2)
+            Remove(k)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DeletingTheFocusedLectureClass_RemovesItWithItsSessions()
         Dim k = MakePeriod()
