@@ -51,8 +51,9 @@ Public Class lorlaVia_LopHocPhanTinChi_PhamVi
         Return True
     End Function
     ''' <summary>
-    ''' Only this overload and the next set mEdit. Edit mode reads mdtPhamVi.Rows during Load, so
-    ''' dtPhamVi must not be Nothing when Edit is True.
+    ''' Only this overload and the next set mEdit; in edit mode the next takes the subject's ID from
+    ''' its row. Edit mode reads mdtPhamVi.Rows during Load, so dtPhamVi must not be Nothing when
+    ''' Edit is True.
     ''' </summary>
     Public Sub ShowDialog(ByVal ID_mon_tc As Integer, ByVal Edit As Boolean, ByVal clsMonTC As MonTinChi_Bussines, ByVal dtPhamVi As DataTable)
         mEdit = Edit
@@ -64,6 +65,7 @@ Public Class lorlaVia_LopHocPhanTinChi_PhamVi
     Public Sub ShowDialog(ByVal dtMonTCInfor As DataTable, ByVal Edit As Boolean, ByVal clsMonTC As MonTinChi_Bussines, ByVal dtPhamVi As DataTable)
         mEdit = Edit
         mdtMonTCInfor = dtMonTCInfor
+        If Edit AndAlso dtMonTCInfor.Rows.Count > 0 Then mID_mon_tc = dtMonTCInfor.Rows(0).Item("ID_mon_tc")
         mclsMonTC = clsMonTC
         mdtPhamVi = dtPhamVi
         MyBase.ShowDialog()
@@ -151,8 +153,8 @@ Public Class lorlaVia_LopHocPhanTinChi_PhamVi
             obj.ID_nganh = Me.cmbID_nganh.SelectedValue
             obj.ID_chuyen_nganh = Me.cmbID_chuyen_nganh.SelectedValue
             obj.Khoa_hoc = Me.cmbKhoa_hoc.SelectedValue
-            ' mID_mon_tc is only set by the ShowDialog(ID_mon_tc, ...) overload. Every other entry
-            ' point leaves it at 0.
+            ' mID_mon_tc is set by the ShowDialog(ID_mon_tc, ...) overload, and from the subject's
+            ' row by the edit overload that takes its table. Every other entry point leaves it at 0.
             mclsMonTC.CapNhat_ESSPhamViDangKy(obj, mID_mon_tc)
             Thongbao("Cập nhật thành công thông tin học phần tín chỉ !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             ' The dialog closes only after a successful save. If the save throws, the message is

@@ -235,6 +235,27 @@ Public Class RegistrationTests
         End Try
     End Sub
 
+    ' Opened for editing with the subject's row (the overload that takes its table), "Cập nhật" stores the scope for that subject.
+    <Fact>
+    Public Sub PhamVi_EditedFromTheSubjectsRow_SavesTheScopeOfThatSubject()
+        Dim k = MakeData()
+        Try
+            Assert.True(Program.SignIn("admin"))
+            Using m As New ModalForms(Sub(f)
+                                          Dim d = TryCast(f, lorlaVia_LopHocPhanTinChi_PhamVi)
+                                          If d Is Nothing Then Return
+                                          d.cmbID_he.SelectedValue = k("he")
+                                          d.cmdSaveUpdate.PerformClick()
+                                      End Sub), frm As New lorlaVia_LopHocPhanTinChi_PhamVi()
+                frm.ShowDialog(Connect.SelectTable("SELECT * FROM PLAN_MonTinChi_TC WHERE ID_mon_tc = " & k("montc")), True, New ESS.Bussines.MonTinChi_Bussines(k("ky")), Connect.SelectTable("SELECT * FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc = " & k("montc")))
+            End Using
+            Assert.Equal(1, CInt(Connect.ExecuteScalar("SELECT COUNT(*) FROM PLAN_PhamViDangKy_TC WHERE ID_he = " & k("he") & " AND ID_mon_tc = " & k("montc"))))
+        Finally
+            Connect.Execute("DELETE FROM PLAN_PhamViDangKy_TC WHERE ID_he = " & k("he"))
+            Remove(k)
+        End Try
+    End Sub
+
     ' The plan screen (the one given, else a new one) on the period (moved to a school year the screen offers) with student DK1 entered by code.
     Friend Shared Function OpenTheoKeHoach(k As Dictionary(Of String, Integer), Optional frm As lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach = Nothing) As lorlaVia_DangKyLopHocPhan_TinChiChoSinhVien_TheoKeHoach
         Dim year As Integer = Date.Now.Year + 5
